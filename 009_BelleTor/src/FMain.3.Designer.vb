@@ -1,0 +1,65 @@
+Partial Class FMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BSeleccionarConexion As System.Windows.Forms.Button
+    Friend WithEvents GrDB As System.Windows.Forms.GroupBox
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabEsquema As System.Windows.Forms.TabPage
+    Friend WithEvents GrEsquema As System.Windows.Forms.GroupBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents BObtenerEsquema As System.Windows.Forms.Button
+    Friend WithEvents TabEjecutar As System.Windows.Forms.TabPage
+    Friend WithEvents CoEsquemaRestriccion1 As System.Windows.Forms.ComboBox
+    Friend WithEvents LRestriccion1 As System.Windows.Forms.Label
+    Friend WithEvents CoEsquemaColeccion As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSB_MostrarDatos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_EjecutarSql As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GrObjetos As System.Windows.Forms.GroupBox
+    Friend WithEvents CoVistas As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents CoTablas As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents TEjecutarSql As System.Windows.Forms.TextBox
+    Friend WithEvents ChIncluirPropietario As System.Windows.Forms.CheckBox
+    Friend WithEvents ChIncluirBaseDatos As System.Windows.Forms.CheckBox
+    Friend WithEvents CoEsquemaRestriccion5 As System.Windows.Forms.ComboBox
+    Friend WithEvents CoEsquemaRestriccion4 As System.Windows.Forms.ComboBox
+    Friend WithEvents CoEsquemaRestriccion3 As System.Windows.Forms.ComboBox
+    Friend WithEvents CoEsquemaRestriccion2 As System.Windows.Forms.ComboBox
+    Friend WithEvents LRestriccion5 As System.Windows.Forms.Label
+    Friend WithEvents LRestriccion4 As System.Windows.Forms.Label
+    Friend WithEvents LRestriccion3 As System.Windows.Forms.Label
+    Friend WithEvents LRestriccion2 As System.Windows.Forms.Label
+    Friend WithEvents BBuscarTabla As System.Windows.Forms.Button
+    Friend WithEvents BBuscarColumna As System.Windows.Forms.Button
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LinksMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AcercaDeDalteTixToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabUtilidades As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents BLinksDefinir As System.Windows.Forms.Button
+    Friend WithEvents BLinksCargar As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents BBorrarTablas As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents BEjecutarArchivo As System.Windows.Forms.Button
+    Friend WithEvents BEjecutar As System.Windows.Forms.Button
+    Friend WithEvents TEjecutar As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents BAplicarFomatoDatos As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BPrueba As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_Seleccion As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_Transaccion_B As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Transaccion_R As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Transaccion_C As System.Windows.Forms.ToolStripButton
+    Friend WithEvents LPool As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents BDiccionario As System.Windows.Forms.Button
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+
+End Class

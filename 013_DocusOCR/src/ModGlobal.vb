@@ -1,0 +1,8 @@
+Module ModGlobal
+
+    ''' <summary>
+    ''' Shared by the whole application; stays Nothing until assigned.
+    ''' </summary>
+    Public Sesion As ZalmeLix.ClSesion
+
+End Module

@@ -1,0 +1,9 @@
+Imports SW
+
+Module ModGlobal
+    Public StrDb As AppDatabase        ' Acceso a la BD
+    Public NombreConexion As String
+    Public CadenaConexion As String
+    Public TipoConexion As Integer
+
+End Module

@@ -1,0 +1,20 @@
+Imports LorvaRa.DalriNex
+Namespace LorvaRa.DalriNex
+Partial Public Class Doc
+
+    Partial Friend Class MatV
+
+#Region "Clasificación"
+
+        Partial Public Class Clasificacion
+
+
+        End Class
+
+#End Region
+
+    End Class
+
+
+End Class
+End Namespace

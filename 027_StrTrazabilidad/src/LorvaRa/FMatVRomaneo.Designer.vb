@@ -1,0 +1,73 @@
+Namespace LorvaRa
+Partial Class FMatVRomaneo
+  Inherits System.Windows.Forms.Form
+
+  Friend WithEvents ValorDeCampoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents EdicionDeRegistrosMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents EdicionPreciosMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents TodosLosCamposToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents SeleccionResultadoAnalisisMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+  Public WithEvents TResultadoAnalisis As System.Windows.Forms.TextBox
+  Public WithEvents Label21 As System.Windows.Forms.Label
+  Public WithEvents TClasificacionInterna As System.Windows.Forms.TextBox
+  Public WithEvents Label20 As System.Windows.Forms.Label
+  Public WithEvents TClasificacion As System.Windows.Forms.TextBox
+  Public WithEvents Label17 As System.Windows.Forms.Label
+  Public WithEvents LInfoProceso As System.Windows.Forms.Label
+  Friend WithEvents MarcarComoAPTAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents MarcarComoNOAPTAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents SeleccionImprimirMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents MarcarBajaAntemortemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents GrChecks As System.Windows.Forms.GroupBox
+  Friend WithEvents CoCheck1 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck1 As System.Windows.Forms.Label
+  Friend WithEvents TabChecks As System.Windows.Forms.TabPage
+  Friend WithEvents CoCheck10 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck10 As System.Windows.Forms.Label
+  Friend WithEvents CoCheck9 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck9 As System.Windows.Forms.Label
+  Friend WithEvents CoCheck8 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck8 As System.Windows.Forms.Label
+  Friend WithEvents CoCheck7 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck7 As System.Windows.Forms.Label
+  Friend WithEvents CoCheck6 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck6 As System.Windows.Forms.Label
+  Friend WithEvents CoCheck5 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck5 As System.Windows.Forms.Label
+  Friend WithEvents CoCheck4 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck4 As System.Windows.Forms.Label
+  Friend WithEvents CoCheck3 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck3 As System.Windows.Forms.Label
+  Friend WithEvents CoCheck2 As System.Windows.Forms.ComboBox
+  Public WithEvents LCheck2 As System.Windows.Forms.Label
+  Public WithEvents TClasificacionInternaTeorica As System.Windows.Forms.TextBox
+  Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+  Public WithEvents TMarcaPelo As System.Windows.Forms.TextBox
+  Public WithEvents Label22 As System.Windows.Forms.Label
+  Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+  Public WithEvents TNumeroPelo As System.Windows.Forms.TextBox
+  Public WithEvents Label23 As System.Windows.Forms.Label
+  Friend WithEvents PanelInferior As System.Windows.Forms.Panel
+  Friend WithEvents CoLista As System.Windows.Forms.ComboBox
+  Public WithEvents Label24 As System.Windows.Forms.Label
+  Public WithEvents LListado As System.Windows.Forms.Label
+  Friend WithEvents LNRegistros As System.Windows.Forms.Label
+  Public WithEvents LInfo As System.Windows.Forms.Label
+  Friend WithEvents GridControl1 As DevExpress.XtraGrid.GridControl
+  Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+  Public WithEvents CoTipoPartida As System.Windows.Forms.ComboBox
+  Public WithEvents Label25 As System.Windows.Forms.Label
+  Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents CalculoPreciosVentaMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents BarraProgreso As System.Windows.Forms.ToolStripProgressBar
+  Friend WithEvents TrazabilidadExpedicionesMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Public WithEvents LGanadero As System.Windows.Forms.Label
+  Public WithEvents TGanadero As System.Windows.Forms.TextBox
+  Public WithEvents BGanadero As System.Windows.Forms.Button
+  Public WithEvents Label27 As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,71 @@
+Namespace StrTrazabilidad
+Partial Class FAlbVComparativos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TS1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_RehacerLista As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Copiar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_Cerrar As System.Windows.Forms.ToolStripButton
+    Public WithEvents FrFechasProd_0 As System.Windows.Forms.GroupBox
+    Public WithEvents CoBlanco_0 As System.Windows.Forms.ComboBox
+    Public WithEvents TEje_0 As System.Windows.Forms.TextBox
+    Public WithEvents BFecha_1 As System.Windows.Forms.Button
+    Public WithEvents BFecha_0 As System.Windows.Forms.Button
+    Public WithEvents TFecha_1 As System.Windows.Forms.TextBox
+    Public WithEvents TFecha_0 As System.Windows.Forms.TextBox
+    Public WithEvents LFecha_6 As System.Windows.Forms.Label
+    Public WithEvents LFecha_4 As System.Windows.Forms.Label
+    Public WithEvents LFecha_1 As System.Windows.Forms.Label
+    Public WithEvents LFecha_0 As System.Windows.Forms.Label
+    Public WithEvents FrFechasProd_1 As System.Windows.Forms.GroupBox
+    Public WithEvents CoBlanco_1 As System.Windows.Forms.ComboBox
+    Public WithEvents TEje_1 As System.Windows.Forms.TextBox
+    Public WithEvents BFecha_3 As System.Windows.Forms.Button
+    Public WithEvents TFecha_3 As System.Windows.Forms.TextBox
+    Public WithEvents TFecha_2 As System.Windows.Forms.TextBox
+    Public WithEvents BFecha_2 As System.Windows.Forms.Button
+    Public WithEvents LFecha_7 As System.Windows.Forms.Label
+    Public WithEvents LFecha_5 As System.Windows.Forms.Label
+    Public WithEvents LFecha_3 As System.Windows.Forms.Label
+    Public WithEvents LFecha_2 As System.Windows.Forms.Label
+    Friend WithEvents PanelTop As System.Windows.Forms.Panel
+    Public WithEvents FrTipoLista As System.Windows.Forms.GroupBox
+    Public WithEvents OTipoLista_2 As System.Windows.Forms.RadioButton
+    Public WithEvents OTipoLista_1 As System.Windows.Forms.RadioButton
+    Public WithEvents OTipoLista_0 As System.Windows.Forms.RadioButton
+    Public WithEvents FrFiltros As System.Windows.Forms.GroupBox
+    Public WithEvents BComercialInterno As System.Windows.Forms.Button
+    Public WithEvents TComercialInterno As System.Windows.Forms.TextBox
+    Public WithEvents BAgente3 As System.Windows.Forms.Button
+    Public WithEvents TAgente3 As System.Windows.Forms.TextBox
+    Public WithEvents TCadena As System.Windows.Forms.TextBox
+    Public WithEvents TCodCanal As System.Windows.Forms.TextBox
+    Public WithEvents TAgente2 As System.Windows.Forms.TextBox
+    Public WithEvents BAgente2 As System.Windows.Forms.Button
+    Public WithEvents BAgente As System.Windows.Forms.Button
+    Public WithEvents TAgente As System.Windows.Forms.TextBox
+    Public WithEvents BTipoTercero As System.Windows.Forms.Button
+    Public WithEvents TTipoTercero As System.Windows.Forms.TextBox
+    Public WithEvents BCentro As System.Windows.Forms.Button
+    Public WithEvents TCentro As System.Windows.Forms.TextBox
+    Public WithEvents BTercero As System.Windows.Forms.Button
+    Public WithEvents TTercero As System.Windows.Forms.TextBox
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents l_l As System.Windows.Forms.Label
+    Public WithEvents FrClientes As System.Windows.Forms.GroupBox
+    Public WithEvents LTotalPer_1 As System.Windows.Forms.Label
+    Public WithEvents LTotalPer_0 As System.Windows.Forms.Label
+    Public WithEvents LPeriodo_1 As System.Windows.Forms.Label
+    Public WithEvents LPeriodo_0 As System.Windows.Forms.Label
+    Public WithEvents FrDivisa As System.Windows.Forms.GroupBox
+End Class
+End Namespace

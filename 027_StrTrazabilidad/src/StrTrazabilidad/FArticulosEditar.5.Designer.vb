@@ -1,0 +1,77 @@
+Namespace StrTrazabilidad
+Partial Class FArticulosEditar
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents TMatPrimaPosibles As System.Windows.Forms.TextBox
+    Public WithEvents BMarcasPosibles As System.Windows.Forms.Button
+    Public WithEvents ChInversion As System.Windows.Forms.CheckBox
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents LCampo As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents ChMaquila As System.Windows.Forms.CheckBox
+    Friend WithEvents SL_TipoIvaCompras As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents SearchLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents SL_TipoIvaVentas As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents SL_TipoArticulo As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents SL_Familia As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents TFechaAlta As System.Windows.Forms.TextBox
+    Public WithEvents TFechaExport As System.Windows.Forms.TextBox
+    Public WithEvents TUsuarioAlta As System.Windows.Forms.TextBox
+    Friend WithEvents TabPageObservacion As System.Windows.Forms.TabPage
+    Public WithEvents TObservaciones As System.Windows.Forms.TextBox
+    Public WithEvents TUsuarioAnulacion As System.Windows.Forms.TextBox
+    Public WithEvents TFechaAnulacion As System.Windows.Forms.TextBox
+    Public WithEvents LFechaAnulacion As System.Windows.Forms.Label
+    Public WithEvents LUsuarioAnulacion As System.Windows.Forms.Label
+    Public WithEvents TUsuarioModifica As System.Windows.Forms.TextBox
+    Public WithEvents TFechaModifica As System.Windows.Forms.TextBox
+    Public WithEvents LFechaModifica As System.Windows.Forms.Label
+    Public WithEvents LUsuarioModifica As System.Windows.Forms.Label
+    Friend WithEvents SL_SerieProduccion As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView4 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents TArtMaquila As System.Windows.Forms.TextBox
+    Public WithEvents Label145 As System.Windows.Forms.Label
+    Friend WithEvents SL_ClaseArticulo As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView5 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents LClaseArticulo As System.Windows.Forms.Label
+    Friend WithEvents TArtEqCong As DevExpress.XtraEditors.ButtonEdit
+    Public WithEvents Label147 As System.Windows.Forms.Label
+    Friend WithEvents TArtEqFresco As DevExpress.XtraEditors.ButtonEdit
+    Public WithEvents Label146 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Public WithEvents Label150 As System.Windows.Forms.Label
+    Public WithEvents Label151 As System.Windows.Forms.Label
+    Public WithEvents TextBox31 As System.Windows.Forms.TextBox
+    Public WithEvents Label149 As System.Windows.Forms.Label
+    Public WithEvents Label148 As System.Windows.Forms.Label
+    Public WithEvents TextBox30 As System.Windows.Forms.TextBox
+    Public WithEvents Label152 As System.Windows.Forms.Label
+    Public WithEvents TDiasRetirada As System.Windows.Forms.TextBox
+    Public WithEvents ChInterno As System.Windows.Forms.CheckBox
+    Public WithEvents ChIntermedio As System.Windows.Forms.CheckBox
+    Public WithEvents BUdProd As System.Windows.Forms.Button
+    Public WithEvents LUdProd As System.Windows.Forms.Label
+    Public WithEvents TUdProd As System.Windows.Forms.TextBox
+    Public WithEvents CoTipoUd As System.Windows.Forms.ComboBox
+    Public WithEvents Label153 As System.Windows.Forms.Label
+    Public WithEvents TextBox32 As System.Windows.Forms.TextBox
+    Public WithEvents TPorcErrPeso As System.Windows.Forms.TextBox
+    Public WithEvents Label154 As System.Windows.Forms.Label
+    Public WithEvents Label155 As System.Windows.Forms.Label
+    Public WithEvents TextBox33 As System.Windows.Forms.TextBox
+    Public WithEvents BUdCompra As System.Windows.Forms.Button
+    Public WithEvents LUdCompra As System.Windows.Forms.Label
+    Public WithEvents TUdCompra As System.Windows.Forms.TextBox
+    Friend WithEvents GrTerceroInterno As System.Windows.Forms.GroupBox
+    Public WithEvents BTerceroInterno As System.Windows.Forms.Button
+    Public WithEvents TTerceroInterno As System.Windows.Forms.TextBox
+    Public WithEvents LTerceroInterno As System.Windows.Forms.Label
+    Public WithEvents EsEnvase As System.Windows.Forms.CheckBox
+    Public WithEvents ChStockPorSaldos As System.Windows.Forms.CheckBox
+    Public WithEvents TFactorCalculoUd As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox19 As System.Windows.Forms.GroupBox
+    Friend WithEvents SL_TipoAux As DevExpress.XtraEditors.SearchLookUpEdit
+End Class
+End Namespace

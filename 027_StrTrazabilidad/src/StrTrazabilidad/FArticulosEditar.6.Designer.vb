@@ -1,0 +1,74 @@
+Namespace StrTrazabilidad
+Partial Class FArticulosEditar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GridView6 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Public WithEvents Label156 As System.Windows.Forms.Label
+    Public WithEvents TextBox35 As System.Windows.Forms.TextBox
+    Public WithEvents Label157 As System.Windows.Forms.Label
+    Friend WithEvents SL_LineaPr As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView7 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents TPorcProdAdicional As System.Windows.Forms.TextBox
+    Public WithEvents Label158 As System.Windows.Forms.Label
+    Public WithEvents TEtiquetaPale As System.Windows.Forms.TextBox
+    Public WithEvents Label159 As System.Windows.Forms.Label
+    Friend WithEvents GrMRP As DevExpress.XtraEditors.GroupControl
+    Public WithEvents TextBox29 As System.Windows.Forms.TextBox
+    Public WithEvents Label160 As System.Windows.Forms.Label
+    Public WithEvents TextBox36 As System.Windows.Forms.TextBox
+    Public WithEvents Label164 As System.Windows.Forms.Label
+    Friend WithEvents GrDiasCompra As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ChMrp_Rec_D As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ChMrp_Rec_S As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ChMrp_Rec_V As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ChMrp_Rec_J As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ChMrp_Rec_X As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ChMrp_Rec_M As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ChMrp_Rec_L As DevExpress.XtraEditors.CheckEdit
+    Public WithEvents Label162 As System.Windows.Forms.Label
+    Public WithEvents TextBox34 As System.Windows.Forms.TextBox
+    Public WithEvents Label161 As System.Windows.Forms.Label
+    Public WithEvents ChProduccionAStock As System.Windows.Forms.CheckBox
+    Public WithEvents ChRecepcionDesglosarPesadas As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
+    Public WithEvents Label165 As System.Windows.Forms.Label
+    Public WithEvents TextBox38 As System.Windows.Forms.TextBox
+    Public WithEvents TextBox41 As System.Windows.Forms.TextBox
+    Public WithEvents Label168 As System.Windows.Forms.Label
+    Public WithEvents Label169 As System.Windows.Forms.Label
+    Public WithEvents TextBox42 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox20 As System.Windows.Forms.GroupBox
+    Public WithEvents Label163 As System.Windows.Forms.Label
+    Public WithEvents TextBox37 As System.Windows.Forms.TextBox
+    Public WithEvents TextBox39 As System.Windows.Forms.TextBox
+    Public WithEvents Label166 As System.Windows.Forms.Label
+    Public WithEvents Label167 As System.Windows.Forms.Label
+    Public WithEvents TextBox40 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents SL_TipoEscPT As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView9 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents SL_TipoEscMP As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView8 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents Label171 As Label
+    Public WithEvents Label170 As Label
+    Public WithEvents TTiposCaja As TextBox
+    Public WithEvents BTiposCaja As Button
+    Public WithEvents LTiposCaja As Label
+    Public WithEvents CheckBox3 As CheckBox
+    Friend WithEvents SL_TipoAnimal As DevExpress.XtraEditors.SearchLookUpEdit
+    Friend WithEvents GridView10 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents LTipoAnimal As Label
+    Public WithEvents CheckBox4 As CheckBox
+    Public WithEvents CheckBox5 As CheckBox
+    Public WithEvents GroupBox23 As GroupBox
+    Public WithEvents TextBox43 As TextBox
+    Public WithEvents Label172 As Label
+    Friend WithEvents GroupBox24 As GroupBox
+    Friend WithEvents Ch_CYE_GenerarLotes As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SL_CYE_CriterioCambioLote As DorraLor.StrSearchLookupEdit
+    Friend WithEvents TabPagePaletizado As TabPage
+    Friend WithEvents SL_CodArticuloPalet As DorraLor.StrSearchLookupEdit
+    Public WithEvents Label112 As Label
+End Class
+End Namespace

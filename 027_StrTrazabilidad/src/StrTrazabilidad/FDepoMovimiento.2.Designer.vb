@@ -1,0 +1,71 @@
+Namespace StrTrazabilidad
+Partial Class FDepoMovimiento
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPageDatosPrincipales As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GrLote2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents BLote2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TLote2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GrFecha As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents BFecha As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TFecha As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GrProceso As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GrCliente As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GrLote As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents BLote As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TLote As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents XtraTabPageDetalle As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents BCancelar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BAceptar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelCentro As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LNCentros As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LNombreCentro As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents CoCentro As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LCodCentro As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LCentro As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelTercero As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LNTerceros As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LNombreTercero As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LCodTercero As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents CoTercero As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LTercero As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelTipoTercero As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LNTiposTercero As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LCodTipoTercero As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LTipoTercero As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents CoTipoTercero As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LNombreTipoTercero As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents CoProceso As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ChMermas As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents XtraTabPageExpedicion As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents BArticulo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TArticulo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents CoTipoDeposito As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GrDestinatario As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GrExpedidor As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents CoTipoMovimiento As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents GrTransporte As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GrDUA As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents XtraTabPageObservacion As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents GridDepo As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridProcesar As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents BSubir As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BBajar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+End Class
+End Namespace

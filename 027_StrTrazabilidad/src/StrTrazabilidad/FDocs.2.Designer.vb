@@ -1,0 +1,69 @@
+Namespace StrTrazabilidad
+Partial Class FDocs
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents RehacerListaMenuItem As ToolStripMenuItem
+    Friend WithEvents CopiarListaMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents CerrarMenuItem As ToolStripMenuItem
+    Friend WithEvents InformesMenuItem As ToolStripMenuItem
+    Friend WithEvents InformesACStrInformesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents InformePorArticulosMenuItem As ToolStripMenuItem
+    Friend WithEvents ComprasPorArticulosuDMenuItem As ToolStripMenuItem
+    Friend WithEvents ComprasPorArticulosYProveedoresMenuItem As ToolStripMenuItem
+    Friend WithEvents ComprasDeUnArticuloMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents DefinirListadosPantallaMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents ActualToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditarMenuItem As ToolStripMenuItem
+    Friend WithEvents SeparadorEditarRegistros As ToolStripSeparator
+    Friend WithEvents EditarRegistrosMenuItem As ToolStripMenuItem
+    Friend WithEvents EdCabeceraMenuItem As ToolStripMenuItem
+    Friend WithEvents EdLineasMenuItem As ToolStripMenuItem
+    Friend WithEvents EdResumenMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents ImprimirMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents CerrarPedidoMenuItem As ToolStripMenuItem
+    Friend WithEvents QuitarFechaDeCierreToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents ClonarActualMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents MarcarMenuItem As ToolStripMenuItem
+    Friend WithEvents GenerarListaDeElementosDesdeExcelMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents AnularActualMenuItem As ToolStripMenuItem
+    Friend WithEvents BorrarActualMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents VerFichaDeCalidadToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TSM_CalidadVerDatos As ToolStripMenuItem
+    Friend WithEvents TSM_RegistrarFichasCalidad As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As ToolStripSeparator
+    Friend WithEvents ReorganizarMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As ToolStripSeparator
+    Friend WithEvents ListaDeElementosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SelecciónToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ConformarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As ToolStripSeparator
+    Friend WithEvents AnularSeleccionMenuItem As ToolStripMenuItem
+    Friend WithEvents BorrarSeleccionMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator22 As ToolStripSeparator
+    Friend WithEvents SeleccionImprimirMenu As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As ToolStripSeparator
+    Friend WithEvents ExportarSeleccionMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As ToolStripSeparator
+    Friend WithEvents MeSelAsociarExpediente As ToolStripMenuItem
+    Friend WithEvents AsignarDepçositoOrigenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator23 As ToolStripSeparator
+    Friend WithEvents SelMarcarFacturadoMenu As ToolStripMenuItem
+    Friend WithEvents SelDesmarcarFacturadoMenu As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As ToolStripSeparator
+    Friend WithEvents RecalcularToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpcionesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NuevaFacutraToolStripMenuItem As ToolStripMenuItem
+End Class
+End Namespace

@@ -1,0 +1,71 @@
+Namespace StrTrazabilidad
+Partial Class FElementosLista
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents BPartida As System.Windows.Forms.Button
+    Public WithEvents TLoteDestino As System.Windows.Forms.TextBox
+    Public WithEvents Label32 As System.Windows.Forms.Label
+    Public WithEvents TLoteOrigen As System.Windows.Forms.TextBox
+    Public WithEvents Label33 As System.Windows.Forms.Label
+    Public WithEvents TLote2 As System.Windows.Forms.TextBox
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents TSeriePr As System.Windows.Forms.TextBox
+    Public WithEvents LSeries As System.Windows.Forms.Label
+    Public WithEvents BSeriePr As System.Windows.Forms.Button
+    Public WithEvents TLote As System.Windows.Forms.TextBox
+    Public WithEvents LLote As System.Windows.Forms.Label
+    Friend WithEvents GrVentas As System.Windows.Forms.GroupBox
+    Public WithEvents GrFechasCierre As System.Windows.Forms.GroupBox
+    Public WithEvents TFechaVentaHasta As System.Windows.Forms.TextBox
+    Public WithEvents TFechaVentaDesde As System.Windows.Forms.TextBox
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents BFechaVentaHasta As System.Windows.Forms.Button
+    Public WithEvents BFechaVentaDesde As System.Windows.Forms.Button
+    Public WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Public WithEvents TPedidoVenta As System.Windows.Forms.TextBox
+    Public WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Public WithEvents Label30 As System.Windows.Forms.Label
+    Public WithEvents BCentro As System.Windows.Forms.Button
+    Public WithEvents Label25 As System.Windows.Forms.Label
+    Public WithEvents TCliente As System.Windows.Forms.TextBox
+    Public WithEvents Label26 As System.Windows.Forms.Label
+    Public WithEvents BCliente As System.Windows.Forms.Button
+    Friend WithEvents GrCompra As System.Windows.Forms.GroupBox
+    Public WithEvents FrFechas As System.Windows.Forms.GroupBox
+    Public WithEvents TFechaRecepcionHasta As System.Windows.Forms.TextBox
+    Public WithEvents TFechaRecepcionDesde As System.Windows.Forms.TextBox
+    Public WithEvents LFecha_1 As System.Windows.Forms.Label
+    Public WithEvents LFecha_0 As System.Windows.Forms.Label
+    Public WithEvents BFechaRecepcionDesde As System.Windows.Forms.Button
+    Public WithEvents BFechaRecepcionHasta As System.Windows.Forms.Button
+    Public WithEvents GrMatanza As System.Windows.Forms.GroupBox
+    Public WithEvents TFechaMatanzaHasta As System.Windows.Forms.TextBox
+    Public WithEvents TFechaMatanzaDesde As System.Windows.Forms.TextBox
+    Public WithEvents LFecha_5 As System.Windows.Forms.Label
+    Public WithEvents LFecha_4 As System.Windows.Forms.Label
+    Public WithEvents BFechaMatanzaHasta As System.Windows.Forms.Button
+    Public WithEvents BFechaMatanzaDesde As System.Windows.Forms.Button
+    Public WithEvents GrEntrTransformacion As System.Windows.Forms.GroupBox
+    Public WithEvents TOperario As System.Windows.Forms.TextBox
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents BOperario As System.Windows.Forms.Button
+    Public WithEvents TFechaEntradaHasta As System.Windows.Forms.TextBox
+    Public WithEvents TFechaEntradaDesde As System.Windows.Forms.TextBox
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents BFechaEntradaHasta As System.Windows.Forms.Button
+    Public WithEvents BFechaEntradaDesde As System.Windows.Forms.Button
+    Public WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Public WithEvents TPartida As System.Windows.Forms.TextBox
+    Public WithEvents TPedidoCompra As System.Windows.Forms.TextBox
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents TProveedor As System.Windows.Forms.TextBox
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents BProveedor As System.Windows.Forms.Button
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents GrGeneral As System.Windows.Forms.GroupBox
+    Friend WithEvents GrFiltros As System.Windows.Forms.GroupBox
+    Public WithEvents TId As System.Windows.Forms.TextBox
+End Class
+End Namespace

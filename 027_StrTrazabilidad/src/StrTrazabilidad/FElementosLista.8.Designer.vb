@@ -1,0 +1,70 @@
+Namespace StrTrazabilidad
+Partial Class FElementosLista
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents BArticulo As System.Windows.Forms.Button
+    Public WithEvents TFamilia As System.Windows.Forms.TextBox
+    Public WithEvents TArticulo As System.Windows.Forms.TextBox
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents BFamilia As System.Windows.Forms.Button
+    Public WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Public WithEvents TUbicacion As System.Windows.Forms.TextBox
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents BUbicacion As System.Windows.Forms.Button
+    Public WithEvents TTipoArticulo As System.Windows.Forms.TextBox
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents BTipoArticulo As System.Windows.Forms.Button
+    Public WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents CoDestinoDetalle As System.Windows.Forms.ComboBox
+    Friend WithEvents CoOrigenDetalle As System.Windows.Forms.ComboBox
+    Friend WithEvents CoDestino As System.Windows.Forms.ComboBox
+    Public WithEvents Label29 As System.Windows.Forms.Label
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Public WithEvents TCodCorto As System.Windows.Forms.TextBox
+    Public WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents CoOrigen As System.Windows.Forms.ComboBox
+    Public WithEvents GrEstado As System.Windows.Forms.GroupBox
+    Friend WithEvents RaUbicaTodos As System.Windows.Forms.RadioButton
+    Friend WithEvents RaUbicaTransf As System.Windows.Forms.RadioButton
+    Friend WithEvents RaUbicaAlmacen As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents TFechaCreacionHasta As System.Windows.Forms.TextBox
+    Public WithEvents BPuesto As System.Windows.Forms.Button
+    Public WithEvents TFechaCreacionDesde As System.Windows.Forms.TextBox
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents TPuesto As System.Windows.Forms.TextBox
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents TUsuario As System.Windows.Forms.TextBox
+    Public WithEvents BFechaCreacionHasta As System.Windows.Forms.Button
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents BFechaCreacionDesde As System.Windows.Forms.Button
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents BUsuario As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Public WithEvents TMarca As TextBox
+    Public WithEvents LMarca As Label
+    Public WithEvents TNumeroMatanza As TextBox
+    Public WithEvents Label31 As Label
+    Friend WithEvents ChMatanza As CheckBox
+    Public WithEvents TCrotal As TextBox
+    Public WithEvents Label35 As Label
+    Public WithEvents TIdMatanza As TextBox
+    Public WithEvents Label34 As Label
+    Friend WithEvents GrAgrupacion As GroupBox
+    Public WithEvents TPalet As TextBox
+    Public WithEvents Label40 As Label
+    Public WithEvents TGrupoCaja As TextBox
+    Public WithEvents Label38 As Label
+    Public WithEvents BMarca As Button
+    Friend WithEvents ChCompras As CheckBox
+    Friend WithEvents ChEntrTransformacion As CheckBox
+    Friend WithEvents ChAgrupacion As CheckBox
+    Friend WithEvents ChVenta As CheckBox
+    Friend WithEvents ChProduccion As CheckBox
+    Public WithEvents TCrotalPropio As TextBox
+    Public WithEvents Label37 As Label
+    Friend WithEvents RaUbicaVendido As RadioButton
+End Class
+End Namespace

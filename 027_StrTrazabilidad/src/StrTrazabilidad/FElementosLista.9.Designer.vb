@@ -1,0 +1,72 @@
+Namespace StrTrazabilidad
+Partial Class FElementosLista
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GrPaises As System.Windows.Forms.GroupBox
+    Public WithEvents TPaisMat As System.Windows.Forms.TextBox
+    Public WithEvents TPaisOri As System.Windows.Forms.TextBox
+    Public WithEvents Label39 As System.Windows.Forms.Label
+    Public WithEvents Label41 As System.Windows.Forms.Label
+    Public WithEvents TPaisCri As System.Windows.Forms.TextBox
+    Public WithEvents Label42 As System.Windows.Forms.Label
+    Public WithEvents TNrsDes As System.Windows.Forms.TextBox
+    Public WithEvents Label45 As System.Windows.Forms.Label
+    Public WithEvents TPaisDes As System.Windows.Forms.TextBox
+    Public WithEvents Label44 As System.Windows.Forms.Label
+    Public WithEvents TNrsMat As System.Windows.Forms.TextBox
+    Public WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents ChEscaner As System.Windows.Forms.CheckBox
+    Public WithEvents TParteDestino As System.Windows.Forms.TextBox
+    Public WithEvents Label47 As System.Windows.Forms.Label
+    Public WithEvents TSeriePrDestino As System.Windows.Forms.TextBox
+    Public WithEvents Label46 As System.Windows.Forms.Label
+    Public WithEvents BSeriePrDestino As System.Windows.Forms.Button
+    Public WithEvents TLote2Destino As System.Windows.Forms.TextBox
+    Public WithEvents Label48 As System.Windows.Forms.Label
+    Public WithEvents BSeriePrOrigen As System.Windows.Forms.Button
+    Public WithEvents TSeriePrOrigen As System.Windows.Forms.TextBox
+    Public WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Public WithEvents TLote2Origen As System.Windows.Forms.TextBox
+    Public WithEvents Label50 As System.Windows.Forms.Label
+    Public WithEvents TParteOrigen As System.Windows.Forms.TextBox
+    Public WithEvents Label51 As System.Windows.Forms.Label
+    Public WithEvents TDespiece As System.Windows.Forms.TextBox
+    Public WithEvents Label52 As System.Windows.Forms.Label
+    Public WithEvents BDespiece As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents CoPrecios As System.Windows.Forms.ComboBox
+    Public WithEvents Label53 As System.Windows.Forms.Label
+    Public WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Public WithEvents TFCadHasta As System.Windows.Forms.TextBox
+    Public WithEvents TFCadDesde As System.Windows.Forms.TextBox
+    Public WithEvents Label54 As System.Windows.Forms.Label
+    Public WithEvents Label55 As System.Windows.Forms.Label
+    Public WithEvents BFCadHasta As System.Windows.Forms.Button
+    Public WithEvents BFCadDesde As System.Windows.Forms.Button
+    Public WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Public WithEvents TFPrefHasta As System.Windows.Forms.TextBox
+    Public WithEvents TFPrefDesde As System.Windows.Forms.TextBox
+    Public WithEvents Label56 As System.Windows.Forms.Label
+    Public WithEvents Label57 As System.Windows.Forms.Label
+    Public WithEvents BFPrefHasta As System.Windows.Forms.Button
+    Public WithEvents BFPrefDesde As System.Windows.Forms.Button
+    Friend WithEvents TSB_VerOrigen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_VerDestino As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_SelCambiarMarca As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Label58 As System.Windows.Forms.Label
+    Public WithEvents CoFinalizado As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSM_SelCambiarLote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_SelCambiarLote2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_SelCambiarPaisOrigen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_SelCambiarPaisCrianza As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModificarDatosDeListaActualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_SelCambiarSerie As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_SelCambiarSerieOrigen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_SelCambiarSerieDestino As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_SelCambiarLoteOrigen As System.Windows.Forms.ToolStripMenuItem
+End Class
+End Namespace

@@ -1,0 +1,72 @@
+Namespace StrTrazabilidad
+Partial Class FEmpresa
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox20 As Windows.Forms.TextBox
+    Friend WithEvents Label24 As Windows.Forms.Label
+    Friend WithEvents TPassword As Windows.Forms.TextBox
+    Friend WithEvents Label30 As Windows.Forms.Label
+    Friend WithEvents TUsuario As Windows.Forms.TextBox
+    Friend WithEvents Label29 As Windows.Forms.Label
+    Friend WithEvents TextBox25 As Windows.Forms.TextBox
+    Friend WithEvents Label31 As Windows.Forms.Label
+    Friend WithEvents GroupBox9 As Windows.Forms.GroupBox
+    Friend WithEvents TabObservacion As Windows.Forms.TabPage
+    Friend WithEvents TextBox26 As Windows.Forms.TextBox
+    Friend WithEvents GroupBox10 As Windows.Forms.GroupBox
+    Friend WithEvents TextBox28 As Windows.Forms.TextBox
+    Friend WithEvents Label33 As Windows.Forms.Label
+    Friend WithEvents TextBox27 As Windows.Forms.TextBox
+    Friend WithEvents Label32 As Windows.Forms.Label
+    Friend WithEvents ChComprobarEstructura As Windows.Forms.CheckBox
+    Friend WithEvents TextBox29 As Windows.Forms.TextBox
+    Friend WithEvents Label34 As Windows.Forms.Label
+    Friend WithEvents Label35 As Windows.Forms.Label
+    Friend WithEvents Label36 As Windows.Forms.Label
+    Friend WithEvents TSB_Datos As Windows.Forms.ToolStripSplitButton
+    Friend WithEvents DelegacionesMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CentrosCosteMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents ComprobarEstructuraMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabImagenes As Windows.Forms.TabPage
+    Friend WithEvents TabImagen As Windows.Forms.TabControl
+    Friend WithEvents TabFondo As Windows.Forms.TabPage
+    Friend WithEvents TabLogo As Windows.Forms.TabPage
+    Friend WithEvents BImagenFondo As Windows.Forms.Button
+    Friend WithEvents Label37 As Windows.Forms.Label
+    Friend WithEvents TImagenFondo As Windows.Forms.TextBox
+    Friend WithEvents TabSello As Windows.Forms.TabPage
+    Friend WithEvents PImagenFondo As Windows.Forms.PictureBox
+    Friend WithEvents PImagenLogo As Windows.Forms.PictureBox
+    Friend WithEvents BImagenLogo As Windows.Forms.Button
+    Friend WithEvents Label38 As Windows.Forms.Label
+    Friend WithEvents TImagenLogo As Windows.Forms.TextBox
+    Friend WithEvents PImagenSello As Windows.Forms.PictureBox
+    Friend WithEvents BImagenSello As Windows.Forms.Button
+    Friend WithEvents Label39 As Windows.Forms.Label
+    Friend WithEvents TImagenSello As Windows.Forms.TextBox
+    Friend WithEvents LColorFondo As Windows.Forms.Label
+    Friend WithEvents LLColorFondo As Windows.Forms.Label
+    Friend WithEvents TConexion As Windows.Forms.TextBox
+    Friend WithEvents ComboBox5 As Windows.Forms.ComboBox
+    Friend WithEvents Label40 As Windows.Forms.Label
+    Friend WithEvents ComboBox6 As Windows.Forms.ComboBox
+    Friend WithEvents Label41 As Windows.Forms.Label
+    Friend WithEvents Label42 As Windows.Forms.Label
+    Friend WithEvents TFechaMaxima As Windows.Forms.TextBox
+    Friend WithEvents BFechaMaxima As Windows.Forms.Button
+    Friend WithEvents BFechaMinima As Windows.Forms.Button
+    Friend WithEvents Label43 As Windows.Forms.Label
+    Friend WithEvents TFechaMinima As Windows.Forms.TextBox
+    Friend WithEvents CoFormaPago As Windows.Forms.ComboBox
+    Friend WithEvents Label44 As Windows.Forms.Label
+    Friend WithEvents ComboBox7 As Windows.Forms.ComboBox
+    Friend WithEvents Label45 As Windows.Forms.Label
+    Friend WithEvents LConexion As Windows.Forms.Label
+    Friend WithEvents GrTarifaC As Windows.Forms.GroupBox
+    Friend WithEvents RaTarifaCFechaDoc As Windows.Forms.RadioButton
+    Friend WithEvents RaTarifaCFechaPedido As Windows.Forms.RadioButton
+    Friend WithEvents RaTarifaCFechaStr As Windows.Forms.RadioButton
+End Class
+End Namespace

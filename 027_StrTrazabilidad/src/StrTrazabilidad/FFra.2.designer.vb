@@ -1,0 +1,69 @@
+Namespace StrTrazabilidad
+Partial Class FFra
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents ChRectificativa As CheckBox
+    Public WithEvents LBruto As Label
+    Public WithEvents L_L_8 As Label
+    Public WithEvents L_L_13 As Label
+    Public WithEvents LDto_3 As Label
+    Public WithEvents LDto_2 As Label
+    Public WithEvents LDto_1 As Label
+    Public WithEvents LDto_0 As Label
+    Public WithEvents L_L_12 As Label
+    Friend WithEvents LVResumen As ListView
+    Public WithEvents LLTercero As Label
+    Public WithEvents BNuevaLinea As Button
+    Friend WithEvents LEsPe As Label
+    Public WithEvents BCancelar As Button
+    Public WithEvents BDireccion As Button
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents FacturaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RecalcularToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImprimirToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditarRegistrosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditarCabeceraToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditarLíneasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditarResumenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditarDetalleToolStripMenuItem As ToolStripMenuItem
+    Public WithEvents TRefTercero As TextBox
+    Friend WithEvents LInfo As Label
+    Friend WithEvents TabControlPie As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents LVVencimientos As ListView
+    Public WithEvents LDelegacion As Label
+    Friend WithEvents CoDelegacion As ComboBox
+    Public WithEvents BQuitarAlbaran As Button
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents TSB_VencimientoNuevo As ToolStripButton
+    Friend WithEvents TSB_VencimientoEditar As ToolStripButton
+    Friend WithEvents TSB_VencimientoBorrar As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents TSB_VencimientoCobro As ToolStripButton
+    Friend WithEvents ToolStripButton1 As ToolStripButton
+    Public WithEvents Label3 As Label
+    Public WithEvents TFechaTercero As TextBox
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents LineasSeleccionadasMenuItem As ToolStripMenuItem
+    Friend WithEvents CambiarIVAMenuItem As ToolStripMenuItem
+    Public WithEvents ChSimplificada As CheckBox
+    Public WithEvents LCambioEur As Label
+    Friend WithEvents XtraTabC As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPageLineas As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPageObs As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabObs As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPageObservaciones As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TObservaciones As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents XtraTabPageObsCab As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TObsCab As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents XtraTabPageObsPie As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TObsPie As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents XtraTabPageConsignatario As DevExpress.XtraTab.XtraTabPage
+    Public WithEvents BVistaPrevia As Button
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents VistaPreviaMenuItem As ToolStripMenuItem
+    Friend WithEvents XtraTabPageLog As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GrLogConta As DevExpress.XtraEditors.GroupControl
+End Class
+End Namespace

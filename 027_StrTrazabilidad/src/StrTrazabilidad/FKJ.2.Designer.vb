@@ -1,0 +1,72 @@
+Namespace StrTrazabilidad
+Partial Class FKJ
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabC As TabControl
+    Friend WithEvents TabAlmacen As TabPage
+    Friend WithEvents TabMovimientos As TabPage
+    Friend WithEvents TabConfiguracion As TabPage
+    Friend WithEvents GrResources As GroupBox
+    Friend WithEvents TResourceEntradaTransformacion As TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents TNombreResourceProducto As TextBox
+    Friend WithEvents TResourceProducto As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents TNombreResourceEntradaTransformacion As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents TabStock As TabControl
+    Friend WithEvents TabStockKJ As TabPage
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents TSB_Lista As ToolStripSplitButton
+    Friend WithEvents RehacerListaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CopiarListaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents BuscarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BuscarSiguienteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents CerrarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TSB_Imprimir As ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents TSB_VerProduccion As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents TSB_Editar As ToolStripButton
+    Friend WithEvents TSB_Borrar As ToolStripButton
+    Friend WithEvents PanelTop As Panel
+    Friend WithEvents GroupBox4 As GroupBox
+    Public WithEvents TLote As TextBox
+    Public WithEvents Label5 As Label
+    Friend WithEvents GroupBox3 As GroupBox
+    Public WithEvents BArticulo As Button
+    Public WithEvents TArticulo As TextBox
+    Public WithEvents Label11 As Label
+    Public WithEvents BFamilia As Button
+    Public WithEvents TFamilia As TextBox
+    Public WithEvents Label10 As Label
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents CoTipoLista As ComboBox
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents RaAgrupado As RadioButton
+    Friend WithEvents RaDetallado As RadioButton
+    Friend WithEvents LV As ListView
+    Friend WithEvents GrConexion As GroupBox
+    Friend WithEvents TCadenaConexion As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents TabMov As TabControl
+    Friend WithEvents TabAcciones As TabPage
+    Friend WithEvents BImportar_ET As Button
+    Friend WithEvents BImportarTodos As Button
+    Friend WithEvents TabLista As TabPage
+    Friend WithEvents ListLog As ListBox
+    Friend WithEvents BImportar_PT As Button
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents GroupBox5 As GroupBox
+    Public WithEvents TMovLote As TextBox
+    Public WithEvents Label7 As Label
+    Friend WithEvents GroupBox6 As GroupBox
+    Public WithEvents BMovArticulo As Button
+    Public WithEvents TMovArticulo As TextBox
+    Public WithEvents Label8 As Label
+End Class
+End Namespace

@@ -1,0 +1,69 @@
+Namespace StrTrazabilidad
+Partial Class FMatVPartidaLinea
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents TSB_Grabar As ToolStripButton
+    Friend WithEvents TSB_Cerrar As ToolStripButton
+    Friend WithEvents PanelTop As Panel
+    Friend WithEvents LLinea As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents LPartida As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents TSexo As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents TFechaNacimiento As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents TCrotal As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents TCodigo As TextBox
+    Public WithEvents BSexo As Button
+    Public WithEvents BFechaNacimiento As Button
+    Public WithEvents BRaza As Button
+    Friend WithEvents TRaza As TextBox
+    Friend WithEvents Label7 As Label
+    Public WithEvents BPaisCri As Button
+    Friend WithEvents TPaisCri As TextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents TExplotacionNacimiento As TextBox
+    Friend WithEvents Label10 As Label
+    Public WithEvents BPaisOri As Button
+    Friend WithEvents TPaisOri As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents TCrotalMadre As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents TObservacion As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents GroupBox3 As GroupBox
+    Public WithEvents LCreadoPor As Label
+    Public WithEvents LFechaCreacion As Label
+    Public WithEvents Label14 As Label
+    Public WithEvents Label15 As Label
+    Friend WithEvents TCrotal2 As TextBox
+    Friend WithEvents Label13 As Label
+    Public WithEvents BCodArticulo As Button
+    Friend WithEvents TCodArticulo As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents LArticulo As Label
+    Friend WithEvents ChMantenerExplotacion As CheckBox
+    Friend WithEvents ToolTip1 As ToolTip
+    Public WithEvents BEditarRegistro As Button
+    Friend WithEvents CoSeguro As ComboBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents LMayor As Label
+    Friend WithEvents LMayor1 As Label
+    Friend WithEvents LMeses As Label
+    Friend WithEvents GrDocumentos As GroupBox
+    Friend WithEvents ChConduce As CheckBox
+    Friend WithEvents ChGuia As CheckBox
+    Friend WithEvents ChDeclaracion As CheckBox
+    Friend WithEvents ChHojaSaneamiento As CheckBox
+    Friend WithEvents ChDib As CheckBox
+    Friend WithEvents ChAutorizacion As CheckBox
+    Friend WithEvents GrNacimiento As GroupBox
+    Friend WithEvents LCodTerceroNacimiento As Label
+    Friend WithEvents TCodTerceroNacimiento As TextBox
+End Class
+End Namespace

@@ -1,0 +1,77 @@
+Namespace StrTrazabilidad
+Partial Class FMatVPartidaLinea
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents BCodTerceroNacimiento As System.Windows.Forms.Button
+    Friend WithEvents GrCrianza As System.Windows.Forms.GroupBox
+    Friend WithEvents LCodTerceroUltimaExpl As System.Windows.Forms.Label
+    Friend WithEvents TCodTerceroUltimaExpl As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents BCodTerceroUltimaExpl As System.Windows.Forms.Button
+    Friend WithEvents ChMantenerUltimaExplotacion As System.Windows.Forms.CheckBox
+    Friend WithEvents TUltimaExplotacion As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents TNumeroPelo As System.Windows.Forms.TextBox
+    Friend WithEvents TMarcaPelo As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents LExplotacion As System.Windows.Forms.Label
+    Friend WithEvents GrSacrificio As System.Windows.Forms.GroupBox
+    Friend WithEvents LOrdenMatanza As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents LFechaMatanza As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LClasificacion As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents LPesoNeto As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents CoEstado As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents LSexoNombre As System.Windows.Forms.Label
+    Friend WithEvents LRazaNombre As System.Windows.Forms.Label
+    Friend WithEvents LPaisOri As System.Windows.Forms.Label
+    Friend WithEvents LPaisCri As System.Windows.Forms.Label
+    Friend WithEvents LProvincia As System.Windows.Forms.Label
+    Friend WithEvents CoEstadoVet As System.Windows.Forms.ComboBox
+    Friend WithEvents CoClasifEdad As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents LDias As System.Windows.Forms.Label
+    Friend WithEvents LClasifEdadNombre As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents LPais As System.Windows.Forms.Label
+    Friend WithEvents ChBajaAnteMortem As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch10 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch9 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch8 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch7 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch6 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch5 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CoRito As System.Windows.Forms.ComboBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents TPrecinto3 As System.Windows.Forms.TextBox
+    Friend WithEvents TPrecinto2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents TPrecinto1 As System.Windows.Forms.TextBox
+    Friend WithEvents TGuia As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents TObsHigados As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents ChProgramaCalidad As System.Windows.Forms.CheckBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabDatos As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageDecomisos As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageObservaciones As System.Windows.Forms.TabPage
+    Friend WithEvents TS1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSB_IncLista As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_IncCopiar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_IncNuevo As System.Windows.Forms.ToolStripButton
+End Class
+End Namespace

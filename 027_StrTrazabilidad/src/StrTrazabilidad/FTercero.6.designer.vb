@@ -1,0 +1,1065 @@
+Namespace StrTrazabilidad
+Partial Class FTercero
+    Inherits System.Windows.Forms.Form
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar con el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()>
+	Private Sub InitializeComponentPart7()
+		Dim resources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(GetType(FTercero))
+		Me.TextBox51.Tag = "T.MAT_TIPO_LIQ"
+		Me.Label183.AutoSize = True
+		Me.Label183.BackColor = System.Drawing.Color.Transparent
+		Me.Label183.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label183.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label183.Location = New System.Drawing.Point(262, 138)
+		Me.Label183.Name = "Label183"
+		Me.Label183.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label183.Size = New System.Drawing.Size(68, 13)
+		Me.Label183.TabIndex = 30
+		Me.Label183.Text = "Liq. Matanza"
+		Me.TextBox50.AcceptsReturn = True
+		Me.TextBox50.BackColor = System.Drawing.SystemColors.Window
+		Me.TextBox50.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.TextBox50.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.TextBox50.Location = New System.Drawing.Point(203, 135)
+		Me.TextBox50.MaxLength = 0
+		Me.TextBox50.Name = "TextBox50"
+		Me.TextBox50.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.TextBox50.Size = New System.Drawing.Size(53, 20)
+		Me.TextBox50.TabIndex = 29
+		Me.TextBox50.Tag = "T.MAT_TIPO_LIQC"
+		Me.Label181.AutoSize = True
+		Me.Label181.BackColor = System.Drawing.Color.Transparent
+		Me.Label181.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label181.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label181.Location = New System.Drawing.Point(10, 138)
+		Me.Label181.Name = "Label181"
+		Me.Label181.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label181.Size = New System.Drawing.Size(187, 13)
+		Me.Label181.TabIndex = 28
+		Me.Label181.Text = "Tipos de liquidación: Compra animales"
+		Me.TextBox45.AcceptsReturn = True
+		Me.TextBox45.BackColor = System.Drawing.SystemColors.Window
+		Me.TextBox45.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.TextBox45.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.TextBox45.Location = New System.Drawing.Point(114, 64)
+		Me.TextBox45.MaxLength = 0
+		Me.TextBox45.Name = "TextBox45"
+		Me.TextBox45.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.TextBox45.Size = New System.Drawing.Size(196, 20)
+		Me.TextBox45.TabIndex = 27
+		Me.TextBox45.Tag = "T.EXPLOTACION"
+		Me.Label173.AutoSize = True
+		Me.Label173.BackColor = System.Drawing.Color.Transparent
+		Me.Label173.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label173.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label173.Location = New System.Drawing.Point(10, 67)
+		Me.Label173.Name = "Label173"
+		Me.Label173.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label173.Size = New System.Drawing.Size(97, 13)
+		Me.Label173.TabIndex = 26
+		Me.Label173.Text = "Código explotación"
+		Me.GroupBox7.Controls.Add(Me.TextBox66)
+		Me.GroupBox7.Controls.Add(Me.Label208)
+		Me.GroupBox7.Controls.Add(Me.TextBox52)
+		Me.GroupBox7.Controls.Add(Me.TextBox49)
+		Me.GroupBox7.Controls.Add(Me.Label177)
+		Me.GroupBox7.Controls.Add(Me.TextBox48)
+		Me.GroupBox7.Controls.Add(Me.Label176)
+		Me.GroupBox7.Controls.Add(Me.TextBox47)
+		Me.GroupBox7.Controls.Add(Me.Label175)
+		Me.GroupBox7.Controls.Add(Me.TextBox46)
+		Me.GroupBox7.Controls.Add(Me.Label174)
+		Me.GroupBox7.Location = New System.Drawing.Point(315, 230)
+		Me.GroupBox7.Name = "GroupBox7"
+		Me.GroupBox7.Size = New System.Drawing.Size(388, 96)
+		Me.GroupBox7.TabIndex = 28
+		Me.GroupBox7.TabStop = False
+		Me.GroupBox7.Text = "Delegación remota"
+		Me.TextBox66.AcceptsReturn = True
+		Me.TextBox66.BackColor = System.Drawing.SystemColors.Window
+		Me.TextBox66.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.TextBox66.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.TextBox66.Location = New System.Drawing.Point(330, 68)
+		Me.TextBox66.MaxLength = 0
+		Me.TextBox66.Name = "TextBox66"
+		Me.TextBox66.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.TextBox66.Size = New System.Drawing.Size(52, 20)
+		Me.TextBox66.TabIndex = 38
+		Me.TextBox66.Tag = "T.REMOTO_UBICACION"
+		Me.Label208.AutoSize = True
+		Me.Label208.BackColor = System.Drawing.Color.Transparent
+		Me.Label208.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label208.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label208.Location = New System.Drawing.Point(249, 71)
+		Me.Label208.Name = "Label208"
+		Me.Label208.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label208.Size = New System.Drawing.Size(80, 13)
+		Me.Label208.TabIndex = 37
+		Me.Label208.Text = "Ubic. traspasos"
+		Me.TextBox52.AcceptsReturn = True
+		Me.TextBox52.BackColor = System.Drawing.SystemColors.Window
+		Me.TextBox52.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.TextBox52.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.TextBox52.Location = New System.Drawing.Point(250, 47)
+		Me.TextBox52.MaxLength = 0
+		Me.TextBox52.Name = "TextBox52"
+		Me.TextBox52.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.TextBox52.Size = New System.Drawing.Size(48, 20)
+		Me.TextBox52.TabIndex = 36
+		Me.TextBox52.Tag = "T.REMOTO_CENTRO"
+		Me.TextBox49.AcceptsReturn = True
+		Me.TextBox49.BackColor = System.Drawing.SystemColors.Window
+		Me.TextBox49.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.TextBox49.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.TextBox49.Location = New System.Drawing.Point(291, 19)
+		Me.TextBox49.MaxLength = 0
+		Me.TextBox49.Name = "TextBox49"
+		Me.TextBox49.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.TextBox49.Size = New System.Drawing.Size(48, 20)
+		Me.TextBox49.TabIndex = 35
+		Me.TextBox49.Tag = "T.REMOTO_TIPOPRO"
+		Me.Label177.AutoSize = True
+		Me.Label177.BackColor = System.Drawing.Color.Transparent
+		Me.Label177.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label177.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label177.Location = New System.Drawing.Point(190, 23)
+		Me.Label177.Name = "Label177"
+		Me.Label177.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label177.Size = New System.Drawing.Size(94, 13)
+		Me.Label177.TabIndex = 34
+		Me.Label177.Text = "Tipo de proveedor"
+		Me.TextBox48.AcceptsReturn = True
+		Me.TextBox48.BackColor = System.Drawing.SystemColors.Window
+		Me.TextBox48.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.TextBox48.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.TextBox48.Location = New System.Drawing.Point(105, 68)
+		Me.TextBox48.MaxLength = 0
+		Me.TextBox48.Name = "TextBox48"
+		Me.TextBox48.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.TextBox48.Size = New System.Drawing.Size(138, 20)
+		Me.TextBox48.TabIndex = 33
+		Me.TextBox48.Tag = "T.REMOTO_INTERNO"
+		Me.Label176.AutoSize = True
+		Me.Label176.BackColor = System.Drawing.Color.Transparent
+		Me.Label176.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label176.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label176.Location = New System.Drawing.Point(4, 71)
+		Me.Label176.Name = "Label176"
+		Me.Label176.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label176.Size = New System.Drawing.Size(79, 13)
+		Me.Label176.TabIndex = 32
+		Me.Label176.Text = "Tercero interno"
+		Me.TextBox47.AcceptsReturn = True
+		Me.TextBox47.BackColor = System.Drawing.SystemColors.Window
+		Me.TextBox47.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.TextBox47.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.TextBox47.Location = New System.Drawing.Point(105, 47)
+		Me.TextBox47.MaxLength = 0
+		Me.TextBox47.Name = "TextBox47"
+		Me.TextBox47.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.TextBox47.Size = New System.Drawing.Size(138, 20)
+		Me.TextBox47.TabIndex = 31
+		Me.TextBox47.Tag = "T.REMOTO_TERCERO"
+		Me.Label175.AutoSize = True
+		Me.Label175.BackColor = System.Drawing.Color.Transparent
+		Me.Label175.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label175.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label175.Location = New System.Drawing.Point(4, 51)
+		Me.Label175.Name = "Label175"
+		Me.Label175.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label175.Size = New System.Drawing.Size(91, 13)
+		Me.Label175.TabIndex = 30
+		Me.Label175.Text = "Código de tercero"
+		Me.TextBox46.AcceptsReturn = True
+		Me.TextBox46.BackColor = System.Drawing.SystemColors.Window
+		Me.TextBox46.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.TextBox46.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.TextBox46.Location = New System.Drawing.Point(105, 19)
+		Me.TextBox46.MaxLength = 0
+		Me.TextBox46.Name = "TextBox46"
+		Me.TextBox46.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.TextBox46.Size = New System.Drawing.Size(48, 20)
+		Me.TextBox46.TabIndex = 29
+		Me.TextBox46.Tag = "T.REMOTO_TIPOCLI"
+		Me.Label174.AutoSize = True
+		Me.Label174.BackColor = System.Drawing.Color.Transparent
+		Me.Label174.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label174.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label174.Location = New System.Drawing.Point(4, 22)
+		Me.Label174.Name = "Label174"
+		Me.Label174.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label174.Size = New System.Drawing.Size(77, 13)
+		Me.Label174.TabIndex = 28
+		Me.Label174.Text = "Tipo de cliente"
+		Me.tdato_87.AcceptsReturn = True
+		Me.tdato_87.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_87.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_87.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_87.Location = New System.Drawing.Point(123, 269)
+		Me.tdato_87.MaxLength = 0
+		Me.tdato_87.Name = "tdato_87"
+		Me.tdato_87.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_87.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_87.TabIndex = 25
+		Me.tdato_87.Tag = "T.CALIF_TERCERO"
+		Me.tdato_86.AcceptsReturn = True
+		Me.tdato_86.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_86.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_86.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_86.Location = New System.Drawing.Point(123, 248)
+		Me.tdato_86.MaxLength = 0
+		Me.tdato_86.Name = "tdato_86"
+		Me.tdato_86.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_86.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_86.TabIndex = 23
+		Me.tdato_86.Tag = "T.CALIF_ZONA"
+		Me.tdato_85.AcceptsReturn = True
+		Me.tdato_85.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_85.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_85.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_85.Location = New System.Drawing.Point(123, 227)
+		Me.tdato_85.MaxLength = 0
+		Me.tdato_85.Name = "tdato_85"
+		Me.tdato_85.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_85.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_85.TabIndex = 21
+		Me.tdato_85.Tag = "T.CALIF_EQUIPAMIENTO"
+		Me.tdato_84.AcceptsReturn = True
+		Me.tdato_84.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_84.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_84.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_84.Location = New System.Drawing.Point(521, 17)
+		Me.tdato_84.MaxLength = 0
+		Me.tdato_84.Name = "tdato_84"
+		Me.tdato_84.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_84.Size = New System.Drawing.Size(182, 20)
+		Me.tdato_84.TabIndex = 19
+		Me.tdato_84.Tag = "T.REFERENCIAS"
+		Me.tdato_83.AcceptsReturn = True
+		Me.tdato_83.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_83.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_83.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_83.Location = New System.Drawing.Point(123, 201)
+		Me.tdato_83.MaxLength = 0
+		Me.tdato_83.Name = "tdato_83"
+		Me.tdato_83.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_83.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_83.TabIndex = 17
+		Me.tdato_83.Tag = "T.FACTURACION"
+		Me.tdato_82.AcceptsReturn = True
+		Me.tdato_82.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_82.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_82.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_82.Location = New System.Drawing.Point(123, 180)
+		Me.tdato_82.MaxLength = 0
+		Me.tdato_82.Name = "tdato_82"
+		Me.tdato_82.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_82.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_82.TabIndex = 15
+		Me.tdato_82.Tag = "T.N_EMPLEADOS"
+		Me.tdato_81.AcceptsReturn = True
+		Me.tdato_81.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_81.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_81.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_81.Location = New System.Drawing.Point(123, 159)
+		Me.tdato_81.MaxLength = 0
+		Me.tdato_81.Name = "tdato_81"
+		Me.tdato_81.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_81.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_81.TabIndex = 13
+		Me.tdato_81.Tag = "T.N_LOCALES_ALQ"
+		Me.tdato_80.AcceptsReturn = True
+		Me.tdato_80.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_80.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_80.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_80.Location = New System.Drawing.Point(123, 138)
+		Me.tdato_80.MaxLength = 0
+		Me.tdato_80.Name = "tdato_80"
+		Me.tdato_80.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_80.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_80.TabIndex = 11
+		Me.tdato_80.Tag = "T.N_LOCALES_PROP"
+		Me.tdato_79.AcceptsReturn = True
+		Me.tdato_79.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_79.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_79.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_79.Location = New System.Drawing.Point(123, 73)
+		Me.tdato_79.MaxLength = 0
+		Me.tdato_79.Name = "tdato_79"
+		Me.tdato_79.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_79.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_79.TabIndex = 5
+		Me.tdato_79.Tag = "T.YYYY_INICIO"
+		Me.tdato_78.AcceptsReturn = True
+		Me.tdato_78.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_78.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_78.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_78.Location = New System.Drawing.Point(123, 117)
+		Me.tdato_78.MaxLength = 0
+		Me.tdato_78.Name = "tdato_78"
+		Me.tdato_78.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_78.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_78.TabIndex = 9
+		Me.tdato_78.Tag = "T.ENCARGADO"
+		Me.tdato_77.AcceptsReturn = True
+		Me.tdato_77.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_77.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_77.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_77.Location = New System.Drawing.Point(123, 96)
+		Me.tdato_77.MaxLength = 0
+		Me.tdato_77.Name = "tdato_77"
+		Me.tdato_77.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_77.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_77.TabIndex = 7
+		Me.tdato_77.Tag = "T.PROPIETARIO"
+		Me.tdato_69.AcceptsReturn = True
+		Me.tdato_69.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_69.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_69.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_69.Location = New System.Drawing.Point(123, 52)
+		Me.tdato_69.MaxLength = 0
+		Me.tdato_69.Name = "tdato_69"
+		Me.tdato_69.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_69.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_69.TabIndex = 3
+		Me.tdato_69.Tag = "T.SUSTITUYE_A"
+		Me.tdato_37.AcceptsReturn = True
+		Me.tdato_37.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_37.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_37.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_37.Location = New System.Drawing.Point(123, 31)
+		Me.tdato_37.MaxLength = 0
+		Me.tdato_37.Name = "tdato_37"
+		Me.tdato_37.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_37.Size = New System.Drawing.Size(154, 20)
+		Me.tdato_37.TabIndex = 1
+		Me.tdato_37.Tag = "T.N_REG_SANITARIO"
+		Me.Label89.AutoSize = True
+		Me.Label89.BackColor = System.Drawing.Color.Transparent
+		Me.Label89.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label89.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label89.Location = New System.Drawing.Point(4, 272)
+		Me.Label89.Name = "Label89"
+		Me.Label89.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label89.Size = New System.Drawing.Size(64, 13)
+		Me.Label89.TabIndex = 24
+		Me.Label89.Text = "Calif. cliente"
+		Me.Label88.AutoSize = True
+		Me.Label88.BackColor = System.Drawing.Color.Transparent
+		Me.Label88.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label88.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label88.Location = New System.Drawing.Point(4, 250)
+		Me.Label88.Name = "Label88"
+		Me.Label88.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label88.Size = New System.Drawing.Size(56, 13)
+		Me.Label88.TabIndex = 22
+		Me.Label88.Text = "Calif. zona"
+		Me.Label87.AutoSize = True
+		Me.Label87.BackColor = System.Drawing.Color.Transparent
+		Me.Label87.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label87.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label87.Location = New System.Drawing.Point(4, 230)
+		Me.Label87.Name = "Label87"
+		Me.Label87.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label87.Size = New System.Drawing.Size(96, 13)
+		Me.Label87.TabIndex = 20
+		Me.Label87.Text = "Calif. equipamiento"
+		Me.Label86.AutoSize = True
+		Me.Label86.BackColor = System.Drawing.Color.Transparent
+		Me.Label86.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label86.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label86.Location = New System.Drawing.Point(448, 20)
+		Me.Label86.Name = "Label86"
+		Me.Label86.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label86.Size = New System.Drawing.Size(64, 13)
+		Me.Label86.TabIndex = 18
+		Me.Label86.Text = "Referencias"
+		Me.Label85.AutoSize = True
+		Me.Label85.BackColor = System.Drawing.Color.Transparent
+		Me.Label85.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label85.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label85.Location = New System.Drawing.Point(4, 205)
+		Me.Label85.Name = "Label85"
+		Me.Label85.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label85.Size = New System.Drawing.Size(63, 13)
+		Me.Label85.TabIndex = 16
+		Me.Label85.Text = "Facturación"
+		Me.Label84.AutoSize = True
+		Me.Label84.BackColor = System.Drawing.Color.Transparent
+		Me.Label84.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label84.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label84.Location = New System.Drawing.Point(4, 184)
+		Me.Label84.Name = "Label84"
+		Me.Label84.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label84.Size = New System.Drawing.Size(73, 13)
+		Me.Label84.TabIndex = 14
+		Me.Label84.Text = "Nº empleados"
+		Me.Label83.AutoSize = True
+		Me.Label83.BackColor = System.Drawing.Color.Transparent
+		Me.Label83.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label83.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label83.Location = New System.Drawing.Point(4, 163)
+		Me.Label83.Name = "Label83"
+		Me.Label83.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label83.Size = New System.Drawing.Size(105, 13)
+		Me.Label83.TabIndex = 12
+		Me.Label83.Text = "Nº locales alquilados"
+		Me.Label82.AutoSize = True
+		Me.Label82.BackColor = System.Drawing.Color.Transparent
+		Me.Label82.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label82.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label82.Location = New System.Drawing.Point(4, 142)
+		Me.Label82.Name = "Label82"
+		Me.Label82.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label82.Size = New System.Drawing.Size(105, 13)
+		Me.Label82.TabIndex = 10
+		Me.Label82.Text = "Nº locales propiedad"
+		Me.Label81.AutoSize = True
+		Me.Label81.BackColor = System.Drawing.Color.Transparent
+		Me.Label81.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label81.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label81.Location = New System.Drawing.Point(4, 77)
+		Me.Label81.Name = "Label81"
+		Me.Label81.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label81.Size = New System.Drawing.Size(99, 13)
+		Me.Label81.TabIndex = 4
+		Me.Label81.Text = "Año inicio actividad"
+		Me.Label80.AutoSize = True
+		Me.Label80.BackColor = System.Drawing.Color.Transparent
+		Me.Label80.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label80.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label80.Location = New System.Drawing.Point(4, 121)
+		Me.Label80.Name = "Label80"
+		Me.Label80.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label80.Size = New System.Drawing.Size(59, 13)
+		Me.Label80.TabIndex = 8
+		Me.Label80.Text = "Encargado"
+		Me.Label79.AutoSize = True
+		Me.Label79.BackColor = System.Drawing.Color.Transparent
+		Me.Label79.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label79.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label79.Location = New System.Drawing.Point(4, 100)
+		Me.Label79.Name = "Label79"
+		Me.Label79.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label79.Size = New System.Drawing.Size(57, 13)
+		Me.Label79.TabIndex = 6
+		Me.Label79.Text = "Propietario"
+		Me.Label71.AutoSize = True
+		Me.Label71.BackColor = System.Drawing.Color.Transparent
+		Me.Label71.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label71.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label71.Location = New System.Drawing.Point(4, 56)
+		Me.Label71.Name = "Label71"
+		Me.Label71.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label71.Size = New System.Drawing.Size(59, 13)
+		Me.Label71.TabIndex = 2
+		Me.Label71.Text = "Sustituye a"
+		Me.Label39.AutoSize = True
+		Me.Label39.BackColor = System.Drawing.Color.Transparent
+		Me.Label39.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label39.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label39.Location = New System.Drawing.Point(4, 32)
+		Me.Label39.Name = "Label39"
+		Me.Label39.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label39.Size = New System.Drawing.Size(82, 13)
+		Me.Label39.TabIndex = 0
+		Me.Label39.Text = "N.Reg.Sanitario"
+		Me.TabContabilidad.Controls.Add(Me.XtraTabCContabilidad)
+		Me.TabContabilidad.Controls.Add(Me.PanelControl1)
+		Me.TabContabilidad.Location = New System.Drawing.Point(4, 22)
+		Me.TabContabilidad.Name = "TabContabilidad"
+		Me.TabContabilidad.Padding = New System.Windows.Forms.Padding(5)
+		Me.TabContabilidad.Size = New System.Drawing.Size(827, 351)
+		Me.TabContabilidad.TabIndex = 7
+		Me.TabContabilidad.Text = "Contabilidad"
+		Me.TabContabilidad.UseVisualStyleBackColor = True
+		Me.XtraTabCContabilidad.Dock = System.Windows.Forms.DockStyle.Fill
+		Me.XtraTabCContabilidad.Location = New System.Drawing.Point(5, 54)
+		Me.XtraTabCContabilidad.Name = "XtraTabCContabilidad"
+		Me.XtraTabCContabilidad.SelectedTabPage = Me.XtraTabPageContabilidadCliente
+		Me.XtraTabCContabilidad.Size = New System.Drawing.Size(817, 292)
+		Me.XtraTabCContabilidad.TabIndex = 38
+		Me.XtraTabCContabilidad.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.XtraTabPageContabilidadCliente, Me.XtraTabPageContabilidadProveedor})
+		Me.XtraTabPageContabilidadCliente.Controls.Add(Me.GrAnaliticaCli)
+		Me.XtraTabPageContabilidadCliente.Controls.Add(Me.GroupBox2)
+		Me.XtraTabPageContabilidadCliente.Name = "XtraTabPageContabilidadCliente"
+		Me.XtraTabPageContabilidadCliente.Size = New System.Drawing.Size(815, 267)
+		Me.XtraTabPageContabilidadCliente.Text = "Cuentas de clientes"
+		Me.GrAnaliticaCli.Controls.Add(Me.SL_CentroCoste3)
+		Me.GrAnaliticaCli.Controls.Add(Me.SL_CentroCoste2)
+		Me.GrAnaliticaCli.Controls.Add(Me.SL_CentroCoste)
+		Me.GrAnaliticaCli.Controls.Add(Me.Label210)
+		Me.GrAnaliticaCli.Controls.Add(Me.Label211)
+		Me.GrAnaliticaCli.Controls.Add(Me.Label46)
+		Me.GrAnaliticaCli.Location = New System.Drawing.Point(371, 3)
+		Me.GrAnaliticaCli.Name = "GrAnaliticaCli"
+		Me.GrAnaliticaCli.Size = New System.Drawing.Size(224, 106)
+		Me.GrAnaliticaCli.TabIndex = 36
+		Me.GrAnaliticaCli.TabStop = False
+		Me.GrAnaliticaCli.Text = "Analítica"
+		Me.SL_CentroCoste3.Location = New System.Drawing.Point(94, 67)
+		Me.SL_CentroCoste3.Name = "SL_CentroCoste3"
+		Me.SL_CentroCoste3.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+		Me.SL_CentroCoste3.Properties.PopupView = Me.GridView2
+		Me.SL_CentroCoste3.Size = New System.Drawing.Size(110, 20)
+		Me.SL_CentroCoste3.TabIndex = 46
+		Me.SL_CentroCoste3.Tag = "T.CENTRO_COSTE3"
+		Me.GridView2.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+		Me.GridView2.Name = "GridView2"
+		Me.GridView2.OptionsSelection.EnableAppearanceFocusedCell = False
+		Me.GridView2.OptionsView.ShowGroupPanel = False
+		Me.SL_CentroCoste2.Location = New System.Drawing.Point(94, 44)
+		Me.SL_CentroCoste2.Name = "SL_CentroCoste2"
+		Me.SL_CentroCoste2.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+		Me.SL_CentroCoste2.Properties.PopupView = Me.GridView1
+		Me.SL_CentroCoste2.Size = New System.Drawing.Size(110, 20)
+		Me.SL_CentroCoste2.TabIndex = 45
+		Me.SL_CentroCoste2.Tag = "T.CENTRO_COSTE2"
+		Me.GridView1.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+		Me.GridView1.Name = "GridView1"
+		Me.GridView1.OptionsSelection.EnableAppearanceFocusedCell = False
+		Me.GridView1.OptionsView.ShowGroupPanel = False
+		Me.SL_CentroCoste.Location = New System.Drawing.Point(94, 21)
+		Me.SL_CentroCoste.Name = "SL_CentroCoste"
+		Me.SL_CentroCoste.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+		Me.SL_CentroCoste.Properties.PopupView = Me.SearchLookUpEdit1View
+		Me.SL_CentroCoste.Size = New System.Drawing.Size(110, 20)
+		Me.SL_CentroCoste.TabIndex = 44
+		Me.SL_CentroCoste.Tag = "T.CENTRO_COSTE"
+		Me.SearchLookUpEdit1View.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+		Me.SearchLookUpEdit1View.Name = "SearchLookUpEdit1View"
+		Me.SearchLookUpEdit1View.OptionsSelection.EnableAppearanceFocusedCell = False
+		Me.SearchLookUpEdit1View.OptionsView.ShowGroupPanel = False
+		Me.Label210.AutoSize = True
+		Me.Label210.BackColor = System.Drawing.Color.Transparent
+		Me.Label210.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label210.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label210.Location = New System.Drawing.Point(13, 47)
+		Me.Label210.Name = "Label210"
+		Me.Label210.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label210.Size = New System.Drawing.Size(78, 13)
+		Me.Label210.TabIndex = 38
+		Me.Label210.Text = "Centro coste 2"
+		Me.Label211.AutoSize = True
+		Me.Label211.BackColor = System.Drawing.Color.Transparent
+		Me.Label211.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label211.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label211.Location = New System.Drawing.Point(13, 70)
+		Me.Label211.Name = "Label211"
+		Me.Label211.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label211.Size = New System.Drawing.Size(78, 13)
+		Me.Label211.TabIndex = 41
+		Me.Label211.Text = "Centro coste 3"
+		Me.GroupBox2.Controls.Add(Me.BInfoC)
+		Me.GroupBox2.Controls.Add(Me.Label99)
+		Me.GroupBox2.Controls.Add(Me.TextBox11)
+		Me.GroupBox2.Controls.Add(Me.Label100)
+		Me.GroupBox2.Controls.Add(Me.Label101)
+		Me.GroupBox2.Controls.Add(Me.TextBox10)
+		Me.GroupBox2.Controls.Add(Me.Label102)
+		Me.GroupBox2.Controls.Add(Me.Label103)
+		Me.GroupBox2.Controls.Add(Me.TextBox9)
+		Me.GroupBox2.Controls.Add(Me.Label104)
+		Me.GroupBox2.Controls.Add(Me.Label105)
+		Me.GroupBox2.Controls.Add(Me.TextBox8)
+		Me.GroupBox2.Controls.Add(Me.Label106)
+		Me.GroupBox2.Controls.Add(Me.Label107)
+		Me.GroupBox2.Controls.Add(Me.TextBox7)
+		Me.GroupBox2.Controls.Add(Me.Label108)
+		Me.GroupBox2.Controls.Add(Me.Label109)
+		Me.GroupBox2.Controls.Add(Me.TextBox6)
+		Me.GroupBox2.Controls.Add(Me.Label110)
+		Me.GroupBox2.Controls.Add(Me.Label111)
+		Me.GroupBox2.Controls.Add(Me.Label112)
+		Me.GroupBox2.Controls.Add(Me.Label113)
+		Me.GroupBox2.Controls.Add(Me.Label114)
+		Me.GroupBox2.Controls.Add(Me.TextBox5)
+		Me.GroupBox2.Controls.Add(Me.Label115)
+		Me.GroupBox2.Controls.Add(Me.TextBox4)
+		Me.GroupBox2.Controls.Add(Me.Label116)
+		Me.GroupBox2.Controls.Add(Me.TextBox12)
+		Me.GroupBox2.Controls.Add(Me.LCuentaCompras)
+		Me.GroupBox2.Controls.Add(Me.TextBox13)
+		Me.GroupBox2.Controls.Add(Me.LCuentaVentas)
+		Me.GroupBox2.Location = New System.Drawing.Point(3, 3)
+		Me.GroupBox2.Name = "GroupBox2"
+		Me.GroupBox2.Size = New System.Drawing.Size(359, 245)
+		Me.GroupBox2.TabIndex = 11
+		Me.GroupBox2.TabStop = False
+		Me.GroupBox2.Text = "CUENTAS CONTABLES CLIENTE"
+		Me.BInfoC.Image = CType(resources.GetObject("BInfoC.Image"), System.Drawing.Image)
+		Me.BInfoC.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+		Me.BInfoC.Location = New System.Drawing.Point(293, 25)
+		Me.BInfoC.Name = "BInfoC"
+		Me.BInfoC.Size = New System.Drawing.Size(57, 23)
+		Me.BInfoC.TabIndex = 35
+		Me.BInfoC.Text = "Info"
+		Me.BInfoC.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.BInfoC.UseVisualStyleBackColor = True
+		Me.Label99.AutoSize = True
+		Me.Label99.Location = New System.Drawing.Point(253, 177)
+		Me.Label99.Name = "Label99"
+		Me.Label99.Size = New System.Drawing.Size(35, 13)
+		Me.Label99.TabIndex = 34
+		Me.Label99.Text = "7000."
+		Me.TextBox11.Location = New System.Drawing.Point(150, 174)
+		Me.TextBox11.MaxLength = 0
+		Me.TextBox11.Name = "TextBox11"
+		Me.TextBox11.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox11.TabIndex = 33
+		Me.TextBox11.Tag = "T.CCLI_ABONOS"
+		Me.Label100.AutoSize = True
+		Me.Label100.Location = New System.Drawing.Point(15, 177)
+		Me.Label100.Name = "Label100"
+		Me.Label100.Size = New System.Drawing.Size(95, 13)
+		Me.Label100.TabIndex = 32
+		Me.Label100.Text = "Cuenta de abonos"
+		Me.Label101.AutoSize = True
+		Me.Label101.Location = New System.Drawing.Point(253, 135)
+		Me.Label101.Name = "Label101"
+		Me.Label101.Size = New System.Drawing.Size(35, 13)
+		Me.Label101.TabIndex = 31
+		Me.Label101.Text = "4300."
+		Me.TextBox10.Location = New System.Drawing.Point(150, 132)
+		Me.TextBox10.MaxLength = 0
+		Me.TextBox10.Name = "TextBox10"
+		Me.TextBox10.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox10.TabIndex = 30
+		Me.TextBox10.Tag = "T.CCLI_PAGOS_CUENTA"
+		Me.Label102.AutoSize = True
+		Me.Label102.Location = New System.Drawing.Point(15, 135)
+		Me.Label102.Name = "Label102"
+		Me.Label102.Size = New System.Drawing.Size(125, 13)
+		Me.Label102.TabIndex = 29
+		Me.Label102.Text = "Pagos por cuenta cliente"
+		Me.Label103.AutoSize = True
+		Me.Label103.Location = New System.Drawing.Point(253, 219)
+		Me.Label103.Name = "Label103"
+		Me.Label103.Size = New System.Drawing.Size(35, 13)
+		Me.Label103.TabIndex = 28
+		Me.Label103.Text = "4730."
+		Me.TextBox9.Location = New System.Drawing.Point(150, 216)
+		Me.TextBox9.MaxLength = 0
+		Me.TextBox9.Name = "TextBox9"
+		Me.TextBox9.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox9.TabIndex = 27
+		Me.TextBox9.Tag = "T.CCLI_IRPF_ALQUILER"
+		Me.Label104.AutoSize = True
+		Me.Label104.Location = New System.Drawing.Point(15, 219)
+		Me.Label104.Name = "Label104"
+		Me.Label104.Size = New System.Drawing.Size(105, 13)
+		Me.Label104.TabIndex = 26
+		Me.Label104.Text = "Cuenta IRPF alquiler"
+		Me.Label105.AutoSize = True
+		Me.Label105.Location = New System.Drawing.Point(253, 198)
+		Me.Label105.Name = "Label105"
+		Me.Label105.Size = New System.Drawing.Size(35, 13)
+		Me.Label105.TabIndex = 25
+		Me.Label105.Text = "4730."
+		Me.TextBox8.Location = New System.Drawing.Point(150, 195)
+		Me.TextBox8.MaxLength = 0
+		Me.TextBox8.Name = "TextBox8"
+		Me.TextBox8.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox8.TabIndex = 24
+		Me.TextBox8.Tag = "T.CCLI_IRPF"
+		Me.Label106.AutoSize = True
+		Me.Label106.Location = New System.Drawing.Point(15, 198)
+		Me.Label106.Name = "Label106"
+		Me.Label106.Size = New System.Drawing.Size(68, 13)
+		Me.Label106.TabIndex = 23
+		Me.Label106.Text = "Cuenta IRPF"
+		Me.Label107.AutoSize = True
+		Me.Label107.Location = New System.Drawing.Point(253, 156)
+		Me.Label107.Name = "Label107"
+		Me.Label107.Size = New System.Drawing.Size(35, 13)
+		Me.Label107.TabIndex = 22
+		Me.Label107.Text = "7000."
+		Me.TextBox7.Location = New System.Drawing.Point(150, 153)
+		Me.TextBox7.MaxLength = 0
+		Me.TextBox7.Name = "TextBox7"
+		Me.TextBox7.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox7.TabIndex = 21
+		Me.TextBox7.Tag = "T.CUENTA_VENTAS"
+		Me.Label108.AutoSize = True
+		Me.Label108.Location = New System.Drawing.Point(15, 156)
+		Me.Label108.Name = "Label108"
+		Me.Label108.Size = New System.Drawing.Size(93, 13)
+		Me.Label108.TabIndex = 20
+		Me.Label108.Text = "Cuenta de ventas"
+		Me.Label109.AutoSize = True
+		Me.Label109.Location = New System.Drawing.Point(253, 114)
+		Me.Label109.Name = "Label109"
+		Me.Label109.Size = New System.Drawing.Size(35, 13)
+		Me.Label109.TabIndex = 19
+		Me.Label109.Text = "4370."
+		Me.TextBox6.Location = New System.Drawing.Point(150, 111)
+		Me.TextBox6.MaxLength = 0
+		Me.TextBox6.Name = "TextBox6"
+		Me.TextBox6.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox6.TabIndex = 18
+		Me.TextBox6.Tag = "T.CCLI_PROVISION"
+		Me.Label110.AutoSize = True
+		Me.Label110.Location = New System.Drawing.Point(15, 114)
+		Me.Label110.Name = "Label110"
+		Me.Label110.Size = New System.Drawing.Size(101, 13)
+		Me.Label110.TabIndex = 17
+		Me.Label110.Text = "Provisión de fondos"
+		Me.Label111.AutoSize = True
+		Me.Label111.Location = New System.Drawing.Point(253, 93)
+		Me.Label111.Name = "Label111"
+		Me.Label111.Size = New System.Drawing.Size(35, 13)
+		Me.Label111.TabIndex = 16
+		Me.Label111.Text = "4370."
+		Me.Label112.AutoSize = True
+		Me.Label112.Location = New System.Drawing.Point(253, 72)
+		Me.Label112.Name = "Label112"
+		Me.Label112.Size = New System.Drawing.Size(35, 13)
+		Me.Label112.TabIndex = 15
+		Me.Label112.Text = "4311."
+		Me.Label113.AutoSize = True
+		Me.Label113.Location = New System.Drawing.Point(253, 51)
+		Me.Label113.Name = "Label113"
+		Me.Label113.Size = New System.Drawing.Size(35, 13)
+		Me.Label113.TabIndex = 14
+		Me.Label113.Text = "4310."
+		Me.Label114.AutoSize = True
+		Me.Label114.Location = New System.Drawing.Point(253, 30)
+		Me.Label114.Name = "Label114"
+		Me.Label114.Size = New System.Drawing.Size(35, 13)
+		Me.Label114.TabIndex = 13
+		Me.Label114.Text = "4300."
+		Me.TextBox5.Location = New System.Drawing.Point(150, 90)
+		Me.TextBox5.MaxLength = 0
+		Me.TextBox5.Name = "TextBox5"
+		Me.TextBox5.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox5.TabIndex = 12
+		Me.TextBox5.Tag = "T.CCLI_ANTICIPOS"
+		Me.Label115.AutoSize = True
+		Me.Label115.Location = New System.Drawing.Point(15, 93)
+		Me.Label115.Name = "Label115"
+		Me.Label115.Size = New System.Drawing.Size(87, 13)
+		Me.Label115.TabIndex = 11
+		Me.Label115.Text = "Cuenta anticipos"
+		Me.TextBox4.Location = New System.Drawing.Point(150, 69)
+		Me.TextBox4.MaxLength = 0
+		Me.TextBox4.Name = "TextBox4"
+		Me.TextBox4.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox4.TabIndex = 10
+		Me.TextBox4.Tag = "T.CCLI_EFECTOS_DTO"
+		Me.Label116.AutoSize = True
+		Me.Label116.Location = New System.Drawing.Point(15, 72)
+		Me.Label116.Name = "Label116"
+		Me.Label116.Size = New System.Drawing.Size(107, 13)
+		Me.Label116.TabIndex = 9
+		Me.Label116.Text = "Efectos al descuento"
+		Me.TextBox12.Location = New System.Drawing.Point(150, 48)
+		Me.TextBox12.MaxLength = 0
+		Me.TextBox12.Name = "TextBox12"
+		Me.TextBox12.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox12.TabIndex = 8
+		Me.TextBox12.Tag = "T.CCLI_EFECTOS_CARTERA"
+		Me.LCuentaCompras.AutoSize = True
+		Me.LCuentaCompras.Location = New System.Drawing.Point(14, 51)
+		Me.LCuentaCompras.Name = "LCuentaCompras"
+		Me.LCuentaCompras.Size = New System.Drawing.Size(96, 13)
+		Me.LCuentaCompras.TabIndex = 7
+		Me.LCuentaCompras.Text = "Efectos en cartera"
+		Me.TextBox13.Location = New System.Drawing.Point(150, 27)
+		Me.TextBox13.MaxLength = 0
+		Me.TextBox13.Name = "TextBox13"
+		Me.TextBox13.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox13.TabIndex = 6
+		Me.TextBox13.Tag = "T.CUENTA_CLIENTE"
+		Me.LCuentaVentas.AutoSize = True
+		Me.LCuentaVentas.Location = New System.Drawing.Point(14, 30)
+		Me.LCuentaVentas.Name = "LCuentaVentas"
+		Me.LCuentaVentas.Size = New System.Drawing.Size(81, 13)
+		Me.LCuentaVentas.TabIndex = 5
+		Me.LCuentaVentas.Text = "Cuenta clientes"
+		Me.XtraTabPageContabilidadProveedor.Controls.Add(Me.GroupBox16)
+		Me.XtraTabPageContabilidadProveedor.Controls.Add(Me.GroupBox4)
+		Me.XtraTabPageContabilidadProveedor.Name = "XtraTabPageContabilidadProveedor"
+		Me.XtraTabPageContabilidadProveedor.Size = New System.Drawing.Size(180, 0)
+		Me.XtraTabPageContabilidadProveedor.Text = "Cuentas de proveedor"
+		Me.GroupBox16.Controls.Add(Me.SL_CentroCostePro3)
+		Me.GroupBox16.Controls.Add(Me.SL_CentroCostePro2)
+		Me.GroupBox16.Controls.Add(Me.SL_CentroCostePro)
+		Me.GroupBox16.Controls.Add(Me.Label212)
+		Me.GroupBox16.Controls.Add(Me.Label213)
+		Me.GroupBox16.Controls.Add(Me.Label214)
+		Me.GroupBox16.Location = New System.Drawing.Point(373, 10)
+		Me.GroupBox16.Name = "GroupBox16"
+		Me.GroupBox16.Size = New System.Drawing.Size(253, 100)
+		Me.GroupBox16.TabIndex = 37
+		Me.GroupBox16.TabStop = False
+		Me.GroupBox16.Text = "Analítica"
+		Me.SL_CentroCostePro3.Location = New System.Drawing.Point(98, 67)
+		Me.SL_CentroCostePro3.Name = "SL_CentroCostePro3"
+		Me.SL_CentroCostePro3.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+		Me.SL_CentroCostePro3.Properties.PopupView = Me.GridView3
+		Me.SL_CentroCostePro3.Size = New System.Drawing.Size(110, 20)
+		Me.SL_CentroCostePro3.TabIndex = 49
+		Me.SL_CentroCostePro3.Tag = "T.CENTRO_COSTE_PRO3"
+		Me.GridView3.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+		Me.GridView3.Name = "GridView3"
+		Me.GridView3.OptionsSelection.EnableAppearanceFocusedCell = False
+		Me.GridView3.OptionsView.ShowGroupPanel = False
+		Me.SL_CentroCostePro2.Location = New System.Drawing.Point(98, 44)
+		Me.SL_CentroCostePro2.Name = "SL_CentroCostePro2"
+		Me.SL_CentroCostePro2.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+		Me.SL_CentroCostePro2.Properties.PopupView = Me.GridView4
+		Me.SL_CentroCostePro2.Size = New System.Drawing.Size(110, 20)
+		Me.SL_CentroCostePro2.TabIndex = 48
+		Me.SL_CentroCostePro2.Tag = "T.CENTRO_COSTE_PRO2"
+		Me.GridView4.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+		Me.GridView4.Name = "GridView4"
+		Me.GridView4.OptionsSelection.EnableAppearanceFocusedCell = False
+		Me.GridView4.OptionsView.ShowGroupPanel = False
+		Me.SL_CentroCostePro.Location = New System.Drawing.Point(98, 21)
+		Me.SL_CentroCostePro.Name = "SL_CentroCostePro"
+		Me.SL_CentroCostePro.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+		Me.SL_CentroCostePro.Properties.PopupView = Me.GridView5
+		Me.SL_CentroCostePro.Size = New System.Drawing.Size(110, 20)
+		Me.SL_CentroCostePro.TabIndex = 47
+		Me.SL_CentroCostePro.Tag = "T.CENTRO_COSTE_PRO"
+		Me.GridView5.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+		Me.GridView5.Name = "GridView5"
+		Me.GridView5.OptionsSelection.EnableAppearanceFocusedCell = False
+		Me.GridView5.OptionsView.ShowGroupPanel = False
+		Me.Label212.AutoSize = True
+		Me.Label212.BackColor = System.Drawing.Color.Transparent
+		Me.Label212.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label212.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label212.Location = New System.Drawing.Point(13, 47)
+		Me.Label212.Name = "Label212"
+		Me.Label212.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label212.Size = New System.Drawing.Size(78, 13)
+		Me.Label212.TabIndex = 38
+		Me.Label212.Text = "Centro coste 2"
+		Me.Label213.AutoSize = True
+		Me.Label213.BackColor = System.Drawing.Color.Transparent
+		Me.Label213.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label213.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label213.Location = New System.Drawing.Point(13, 69)
+		Me.Label213.Name = "Label213"
+		Me.Label213.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label213.Size = New System.Drawing.Size(78, 13)
+		Me.Label213.TabIndex = 41
+		Me.Label213.Text = "Centro coste 3"
+		Me.Label214.AutoSize = True
+		Me.Label214.BackColor = System.Drawing.Color.Transparent
+		Me.Label214.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label214.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label214.Location = New System.Drawing.Point(13, 24)
+		Me.Label214.Name = "Label214"
+		Me.Label214.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label214.Size = New System.Drawing.Size(69, 13)
+		Me.Label214.TabIndex = 31
+		Me.Label214.Text = "Centro coste"
+		Me.GroupBox4.Controls.Add(Me.BInfoP)
+		Me.GroupBox4.Controls.Add(Me.Label117)
+		Me.GroupBox4.Controls.Add(Me.TextBox14)
+		Me.GroupBox4.Controls.Add(Me.Label118)
+		Me.GroupBox4.Controls.Add(Me.Label119)
+		Me.GroupBox4.Controls.Add(Me.TextBox15)
+		Me.GroupBox4.Controls.Add(Me.Label120)
+		Me.GroupBox4.Controls.Add(Me.Label121)
+		Me.GroupBox4.Controls.Add(Me.TextBox16)
+		Me.GroupBox4.Controls.Add(Me.Label122)
+		Me.GroupBox4.Controls.Add(Me.Label123)
+		Me.GroupBox4.Controls.Add(Me.TextBox17)
+		Me.GroupBox4.Controls.Add(Me.Label124)
+		Me.GroupBox4.Controls.Add(Me.Label125)
+		Me.GroupBox4.Controls.Add(Me.Label126)
+		Me.GroupBox4.Controls.Add(Me.Label127)
+		Me.GroupBox4.Controls.Add(Me.TextBox18)
+		Me.GroupBox4.Controls.Add(Me.Label128)
+		Me.GroupBox4.Controls.Add(Me.TextBox20)
+		Me.GroupBox4.Controls.Add(Me.Label129)
+		Me.GroupBox4.Controls.Add(Me.TextBox21)
+		Me.GroupBox4.Controls.Add(Me.Label130)
+		Me.GroupBox4.Location = New System.Drawing.Point(3, 4)
+		Me.GroupBox4.Name = "GroupBox4"
+		Me.GroupBox4.Size = New System.Drawing.Size(360, 214)
+		Me.GroupBox4.TabIndex = 12
+		Me.GroupBox4.TabStop = False
+		Me.GroupBox4.Text = "CUENTAS CONTABLES PROVEEDOR"
+		Me.BInfoP.Image = CType(resources.GetObject("BInfoP.Image"), System.Drawing.Image)
+		Me.BInfoP.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+		Me.BInfoP.Location = New System.Drawing.Point(293, 25)
+		Me.BInfoP.Name = "BInfoP"
+		Me.BInfoP.Size = New System.Drawing.Size(57, 23)
+		Me.BInfoP.TabIndex = 35
+		Me.BInfoP.Text = "Info"
+		Me.BInfoP.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.BInfoP.UseVisualStyleBackColor = True
+		Me.Label117.AutoSize = True
+		Me.Label117.Location = New System.Drawing.Point(253, 114)
+		Me.Label117.Name = "Label117"
+		Me.Label117.Size = New System.Drawing.Size(35, 13)
+		Me.Label117.TabIndex = 34
+		Me.Label117.Text = "6000."
+		Me.TextBox14.Location = New System.Drawing.Point(150, 111)
+		Me.TextBox14.MaxLength = 0
+		Me.TextBox14.Name = "TextBox14"
+		Me.TextBox14.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox14.TabIndex = 33
+		Me.TextBox14.Tag = "T.CPRO_ABONOS"
+		Me.Label118.AutoSize = True
+		Me.Label118.Location = New System.Drawing.Point(15, 114)
+		Me.Label118.Name = "Label118"
+		Me.Label118.Size = New System.Drawing.Size(95, 13)
+		Me.Label118.TabIndex = 32
+		Me.Label118.Text = "Cuenta de abonos"
+		Me.Label119.AutoSize = True
+		Me.Label119.Location = New System.Drawing.Point(253, 156)
+		Me.Label119.Name = "Label119"
+		Me.Label119.Size = New System.Drawing.Size(35, 13)
+		Me.Label119.TabIndex = 28
+		Me.Label119.Text = "4751."
+		Me.TextBox15.Location = New System.Drawing.Point(150, 153)
+		Me.TextBox15.MaxLength = 0
+		Me.TextBox15.Name = "TextBox15"
+		Me.TextBox15.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox15.TabIndex = 27
+		Me.TextBox15.Tag = "T.CPRO_IRPF_ALQUILER"
+		Me.Label120.AutoSize = True
+		Me.Label120.Location = New System.Drawing.Point(15, 156)
+		Me.Label120.Name = "Label120"
+		Me.Label120.Size = New System.Drawing.Size(105, 13)
+		Me.Label120.TabIndex = 26
+		Me.Label120.Text = "Cuenta IRPF alquiler"
+		Me.Label121.AutoSize = True
+		Me.Label121.Location = New System.Drawing.Point(253, 135)
+		Me.Label121.Name = "Label121"
+		Me.Label121.Size = New System.Drawing.Size(35, 13)
+		Me.Label121.TabIndex = 25
+		Me.Label121.Text = "4751."
+		Me.TextBox16.Location = New System.Drawing.Point(150, 132)
+		Me.TextBox16.MaxLength = 0
+		Me.TextBox16.Name = "TextBox16"
+		Me.TextBox16.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox16.TabIndex = 24
+		Me.TextBox16.Tag = "T.CPRO_IRPF"
+		Me.Label122.AutoSize = True
+		Me.Label122.Location = New System.Drawing.Point(15, 135)
+		Me.Label122.Name = "Label122"
+		Me.Label122.Size = New System.Drawing.Size(68, 13)
+		Me.Label122.TabIndex = 23
+		Me.Label122.Text = "Cuenta IRPF"
+		Me.Label123.AutoSize = True
+		Me.Label123.Location = New System.Drawing.Point(253, 93)
+		Me.Label123.Name = "Label123"
+		Me.Label123.Size = New System.Drawing.Size(35, 13)
+		Me.Label123.TabIndex = 22
+		Me.Label123.Text = "6000."
+		Me.TextBox17.Location = New System.Drawing.Point(150, 90)
+		Me.TextBox17.MaxLength = 0
+		Me.TextBox17.Name = "TextBox17"
+		Me.TextBox17.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox17.TabIndex = 21
+		Me.TextBox17.Tag = "T.CUENTA_COMPRAS"
+		Me.Label124.AutoSize = True
+		Me.Label124.Location = New System.Drawing.Point(15, 93)
+		Me.Label124.Name = "Label124"
+		Me.Label124.Size = New System.Drawing.Size(100, 13)
+		Me.Label124.TabIndex = 20
+		Me.Label124.Text = "Cuenta de compras"
+		Me.Label125.AutoSize = True
+		Me.Label125.Location = New System.Drawing.Point(253, 72)
+		Me.Label125.Name = "Label125"
+		Me.Label125.Size = New System.Drawing.Size(35, 13)
+		Me.Label125.TabIndex = 16
+		Me.Label125.Text = "4070."
+		Me.Label126.AutoSize = True
+		Me.Label126.Location = New System.Drawing.Point(253, 51)
+		Me.Label126.Name = "Label126"
+		Me.Label126.Size = New System.Drawing.Size(35, 13)
+		Me.Label126.TabIndex = 14
+		Me.Label126.Text = "4010."
+		Me.Label127.AutoSize = True
+		Me.Label127.Location = New System.Drawing.Point(253, 30)
+		Me.Label127.Name = "Label127"
+		Me.Label127.Size = New System.Drawing.Size(35, 13)
+		Me.Label127.TabIndex = 13
+		Me.Label127.Text = "4000."
+		Me.TextBox18.Location = New System.Drawing.Point(150, 69)
+		Me.TextBox18.MaxLength = 0
+		Me.TextBox18.Name = "TextBox18"
+		Me.TextBox18.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox18.TabIndex = 12
+		Me.TextBox18.Tag = "T.CPRO_ANTICIPOS"
+		Me.Label128.AutoSize = True
+		Me.Label128.Location = New System.Drawing.Point(15, 72)
+		Me.Label128.Name = "Label128"
+		Me.Label128.Size = New System.Drawing.Size(87, 13)
+		Me.Label128.TabIndex = 11
+		Me.Label128.Text = "Cuenta anticipos"
+		Me.TextBox20.Location = New System.Drawing.Point(150, 48)
+		Me.TextBox20.MaxLength = 0
+		Me.TextBox20.Name = "TextBox20"
+		Me.TextBox20.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox20.TabIndex = 8
+		Me.TextBox20.Tag = "T.CPRO_EFECTOS_PAGAR"
+		Me.Label129.AutoSize = True
+		Me.Label129.Location = New System.Drawing.Point(14, 51)
+		Me.Label129.Name = "Label129"
+		Me.Label129.Size = New System.Drawing.Size(83, 13)
+		Me.Label129.TabIndex = 7
+		Me.Label129.Text = "Efectos a pagar"
+		Me.TextBox21.Location = New System.Drawing.Point(150, 27)
+		Me.TextBox21.MaxLength = 0
+		Me.TextBox21.Name = "TextBox21"
+		Me.TextBox21.Size = New System.Drawing.Size(97, 21)
+		Me.TextBox21.TabIndex = 6
+		Me.TextBox21.Tag = "T.CUENTA_PROVEEDOR"
+		Me.Label130.AutoSize = True
+		Me.Label130.Location = New System.Drawing.Point(14, 30)
+		Me.Label130.Name = "Label130"
+		Me.Label130.Size = New System.Drawing.Size(106, 13)
+		Me.Label130.TabIndex = 5
+		Me.Label130.Text = "Cuenta proveedores"
+		Me.PanelControl1.Controls.Add(Me.Label43)
+		Me.PanelControl1.Controls.Add(Me.tdato_41)
+		Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Top
+		Me.PanelControl1.Location = New System.Drawing.Point(5, 5)
+		Me.PanelControl1.Name = "PanelControl1"
+		Me.PanelControl1.Size = New System.Drawing.Size(817, 49)
+		Me.PanelControl1.TabIndex = 39
+		Me.Label43.AutoSize = True
+		Me.Label43.BackColor = System.Drawing.Color.Transparent
+		Me.Label43.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label43.ForeColor = System.Drawing.SystemColors.Highlight
+		Me.Label43.Location = New System.Drawing.Point(10, 17)
+		Me.Label43.Name = "Label43"
+		Me.Label43.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label43.Size = New System.Drawing.Size(145, 13)
+		Me.Label43.TabIndex = 0
+		Me.Label43.Text = "Cuenta contable por defecto"
+		Me.tdato_41.AcceptsReturn = True
+		Me.tdato_41.BackColor = System.Drawing.SystemColors.Window
+		Me.tdato_41.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.tdato_41.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.tdato_41.Location = New System.Drawing.Point(161, 14)
+		Me.tdato_41.MaxLength = 0
+		Me.tdato_41.Name = "tdato_41"
+		Me.tdato_41.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.tdato_41.Size = New System.Drawing.Size(125, 21)
+		Me.tdato_41.TabIndex = 1
+		Me.tdato_41.Tag = "T.NUM_CUENTA"
+		Me.TabArticulos.Controls.Add(Me.GroupBox5)
+		Me.TabArticulos.Location = New System.Drawing.Point(4, 22)
+		Me.TabArticulos.Name = "TabArticulos"
+		Me.TabArticulos.Padding = New System.Windows.Forms.Padding(4)
+		Me.TabArticulos.Size = New System.Drawing.Size(827, 351)
+		Me.TabArticulos.TabIndex = 8
+		Me.TabArticulos.Text = "Artículos"
+		Me.TabArticulos.UseVisualStyleBackColor = True
+		Me.GroupBox5.BackColor = System.Drawing.Color.Transparent
+	End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,74 @@
+Namespace StrTrazabilidad
+Partial Friend Class FTercero
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Public WithEvents TextBox49 As System.Windows.Forms.TextBox
+    Public WithEvents Label177 As System.Windows.Forms.Label
+    Public WithEvents TextBox48 As System.Windows.Forms.TextBox
+    Public WithEvents Label176 As System.Windows.Forms.Label
+    Public WithEvents TextBox47 As System.Windows.Forms.TextBox
+    Public WithEvents Label175 As System.Windows.Forms.Label
+    Public WithEvents TextBox46 As System.Windows.Forms.TextBox
+    Public WithEvents Label174 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Public WithEvents TextBox51 As System.Windows.Forms.TextBox
+    Public WithEvents Label183 As System.Windows.Forms.Label
+    Public WithEvents TextBox50 As System.Windows.Forms.TextBox
+    Public WithEvents Label181 As System.Windows.Forms.Label
+    Friend WithEvents BVinculos As System.Windows.Forms.Button
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Public WithEvents Label184 As System.Windows.Forms.Label
+    Friend WithEvents GrA3erp As System.Windows.Forms.GroupBox
+    Public WithEvents NexusNRiesgo As System.Windows.Forms.Label
+    Public WithEvents NexusNPteCobro As System.Windows.Forms.Label
+    Public WithEvents NexusNDescontado As System.Windows.Forms.Label
+    Public WithEvents NexusNPteRecibir As System.Windows.Forms.Label
+    Public WithEvents Label192 As System.Windows.Forms.Label
+    Public WithEvents NexusRiesgo As System.Windows.Forms.Label
+    Public WithEvents BNexusPteCobro As System.Windows.Forms.Button
+    Public WithEvents Label190 As System.Windows.Forms.Label
+    Public WithEvents NexusPteCobro As System.Windows.Forms.Label
+    Public WithEvents BNexusDescontado As System.Windows.Forms.Button
+    Public WithEvents Label187 As System.Windows.Forms.Label
+    Public WithEvents NexusDescontado As System.Windows.Forms.Label
+    Public WithEvents BNexusPteRecibir As System.Windows.Forms.Button
+    Public WithEvents Label185 As System.Windows.Forms.Label
+    Public WithEvents NexusPteRecibir As System.Windows.Forms.Label
+    Public WithEvents Label203 As System.Windows.Forms.Label
+    Public WithEvents NexusRiesgoVencido As System.Windows.Forms.Label
+    Public WithEvents NexusPteCobroVencido As System.Windows.Forms.Label
+    Public WithEvents NexusDescontadoVencido As System.Windows.Forms.Label
+    Public WithEvents NexusPteRecibirVencido As System.Windows.Forms.Label
+    Public WithEvents Label198 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSB_Nexus As System.Windows.Forms.ToolStripButton
+    Public WithEvents NexusNRiesgoVencido As System.Windows.Forms.Label
+    Public WithEvents NexusNPteCobroVencido As System.Windows.Forms.Label
+    Public WithEvents NexusNDescontadoVencido As System.Windows.Forms.Label
+    Public WithEvents NexusNPteRecibirVencido As System.Windows.Forms.Label
+    Public WithEvents NexusNEnCarteraVencido As System.Windows.Forms.Label
+    Public WithEvents NexusEnCarteraVencido As System.Windows.Forms.Label
+    Public WithEvents NexusNEnCartera As System.Windows.Forms.Label
+    Public WithEvents BNexusEnCartera As System.Windows.Forms.Button
+    Public WithEvents Label207 As System.Windows.Forms.Label
+    Public WithEvents NexusEnCartera As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Public WithEvents BNexusRiesgo As System.Windows.Forms.Button
+    Public WithEvents TSigla2 As System.Windows.Forms.TextBox
+    Public WithEvents TextBox52 As System.Windows.Forms.TextBox
+    Public WithEvents CheckBox5 As System.Windows.Forms.CheckBox
+    Public WithEvents CheckBox4 As System.Windows.Forms.CheckBox
+    Public WithEvents CheckBox7 As System.Windows.Forms.CheckBox
+    Public WithEvents CheckBox6 As System.Windows.Forms.CheckBox
+    Public WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Public WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Public WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Public WithEvents TextBox54 As System.Windows.Forms.TextBox
+    Public WithEvents Label186 As System.Windows.Forms.Label
+    Public WithEvents BTipoExplotacion As System.Windows.Forms.Button
+    Public WithEvents TTipoExplotacion As System.Windows.Forms.TextBox
+    Public WithEvents Label189 As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,5 @@
+Namespace StrTrazabilidad.StrT
+Partial Public Class Datos
+
+End Class
+End Namespace

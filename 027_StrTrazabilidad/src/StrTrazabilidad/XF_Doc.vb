@@ -1,0 +1,37 @@
+Namespace StrTrazabilidad
+Public Class XF_Doc
+  ''' <summary>
+  ''' Must be assigned before the strip first paints; the painter reads its type and type name.
+  ''' </summary>
+  Public z_Docu As StrT.Docu
+
+  Private Sub PictIzquierda_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles PictIzquierda.Paint
+    Try
+
+      Dim AzulCl As Color
+      Dim AzulOs As Color
+
+      ' Types other than the two customer-deposit kinds fall back to white and black.
+      Select Case z_Docu.Tipo
+        Case StrT.Docu.Tipos.DepCli_E
+          AzulCl = Color.IndianRed
+          AzulOs = Color.Orange
+        Case StrT.Docu.Tipos.DepCli_S
+          AzulCl = Color.SpringGreen
+          AzulOs = Color.DarkGreen
+        Case Else
+          AzulCl = Color.White
+          AzulOs = Color.Black
+      End Select
+
+      Dim fuente As New Font("Arial Black", 30, FontStyle.Bold)
+
+      SL.Dibujo.RellenaEfectoGradiente(e.Graphics, e.Graphics.ClipBounds, AzulCl, AzulOs, Drawing2D.LinearGradientMode.Vertical, z_Docu.NombreTipoDocumento, 0, 0, fuente, Nothing)
+
+    Catch ex As Exception
+
+    End Try
+
+  End Sub
+End Class
+End Namespace

@@ -1,0 +1,4 @@
+Option Explicit On
+Partial Public Class __Core
+
+End Class
