@@ -1,0 +1,3840 @@
+-- Empresa.sql: tables of a company database (the one that T_Empresas.Conexion opens).
+-- Columns and types follow what the code reads and writes. The tables that SL.__Estructura
+-- declares for a company (MV_*, DocOfe*, DocControlTte, ZI_*, ZS_*, FORM_*, UT_Sql*, WF_*,
+-- CFG_Deposito ...) are created by the program's own structure check and are not repeated here.
+-- Plain T-SQL; one statement per ';' at a line end.
+
+CREATE TABLE AL_Inventarios (
+    Inventario int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Almacen varchar(50),
+    Fecha datetime
+);
+
+CREATE TABLE AL_InventariosLin (
+    CodArticulo varchar(20),
+    Inventario int,
+    Unidades decimal(18,4),
+    kg decimal(18,4),
+    Importe decimal(18,4)
+);
+
+CREATE TABLE AL_Movim (
+    Fecha datetime,
+    Almacen varchar(50),
+    ID int,
+    CodArticulo varchar(20),
+    SaldoUnidades decimal(18,4),
+    SaldoKg decimal(18,4),
+    SaldoImporte decimal(18,4),
+    TipoMov varchar(20),
+    documento varchar(50),
+    cliente varchar(50),
+    Proveedor varchar(50),
+    Signo varchar(50),
+    Unidades decimal(18,4),
+    kg decimal(18,4),
+    Cantidad decimal(18,4),
+    Precio decimal(18,4),
+    Importe decimal(18,4),
+    UsuarioCrea varchar(50),
+    FechaCrea datetime,
+    FechaActualiza datetime,
+    UsuarioActualiza varchar(50)
+);
+
+CREATE TABLE ARTICULOS (
+    Cod_Articulo varchar(7) NOT NULL,
+    FAMILIA varchar(50),
+    Nombre varchar(100),
+    Usuario_Crea varchar(20),
+    Fecha_Crea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    COD_EAN varchar(20),
+    FECHA_BLOQUEO datetime,
+    ETI_EAN_PRE_IMPORTE decimal(18,4),
+    TipoIvaVenta varchar(20),
+    TIPO_ARTICULO varchar(20),
+    PESO_MAX decimal(18,4),
+    PESO_MIN decimal(18,4),
+    PRECIO_PVP decimal(18,4),
+    KJ_ProductId varchar(50),
+    CODIGO_ADUANA varchar(20),
+    VALOR_SEGURO decimal(18,4),
+    Estado varchar(20),
+    FECHA_ALTA datetime,
+    PRECIO_COMPRA decimal(18,4),
+    PRECIO_REF decimal(18,4),
+    CH_RECEPCION bit,
+    TIPO_TERCERO varchar(20),
+    VOZ varchar(50),
+    DESCRIPCION varchar(100),
+    CAJAS_PALET int,
+    IDIOMA_7 varchar(50),
+    TARA decimal(18,4),
+    CH_POCKET_PC bit,
+    SERIE_PR varchar(50),
+    USUARIO_ALTA varchar(50),
+    COSTE_ESTANDAR decimal(18,4),
+    PRECIO_COSTE_TRANSF decimal(18,4),
+    PRECIO_MIN_VENTA decimal(18,4),
+    CLASIF_MATANZA varchar(50),
+    CH_ALM_MECALUX bit,
+    CH_PRODUCTO_TERMINADO bit,
+    CH_DEPOSITO bit,
+    UDS_CAJA int,
+    ETI_PLU varchar(50),
+    CUENTA_COMPRAS varchar(50),
+    CUENTA_COMPRAS_AB varchar(50),
+    CUENTA_VENTAS varchar(50),
+    CUENTA_VENTAS_AB varchar(50),
+    KJ_Location varchar(50),
+    COD_EST1 varchar(20),
+    COD_EST2 varchar(20),
+    COD_EST3 varchar(20),
+    COD_EST4 varchar(20),
+    CODIGO_REMOTO varchar(20),
+    EsEnvase bit,
+    ETI_TEXTO_20 varchar(50),
+    PESO_MEDIO decimal(18,4),
+    EXP_PESO_MAX decimal(18,4),
+    TIPO_PRECIO varchar(20),
+    TipoIvaCompra varchar(20),
+    TIPO_ALMACEN varchar(20),
+    UD_FACT decimal(18,4),
+    TIPO_MP varchar(20),
+    COD_CORTO varchar(20),
+    LINEA_PR int,
+    CCoste_C1 decimal(18,4),
+    Clase varchar(50),
+    STOCK_MIN decimal(18,4),
+    CH_VENTAS bit,
+    ArtGen varchar(50),
+    PVP_MIN decimal(18,4),
+    DiasRetirada int,
+    TipoAux varchar(20),
+    STOCK_MAX decimal(18,4),
+    C_Cantidad_pedido_min decimal(18,4),
+    C_Cantidad_Lote decimal(18,4),
+    UD_COMPRA decimal(18,4),
+    UD_EXPED decimal(18,4),
+    MRP_PorcRoturas decimal(18,4),
+    MRP_DiasConsumoStockSeg decimal(18,4),
+    MRP_Rec_L varchar(50),
+    MRP_Rec_M varchar(50),
+    MRP_Rec_X varchar(50),
+    MRP_Rec_J varchar(50),
+    MRP_Rec_V varchar(50),
+    MRP_Rec_S varchar(50),
+    MRP_Rec_D varchar(50),
+    Tara_Bqta decimal(18,4),
+    TIPO_PALET varchar(20),
+    ENVASE varchar(50),
+    TIPO_CAJA varchar(20),
+    FactorCalculoUd decimal(18,4),
+    DIAS_CADUCIDAD_FRESCO int,
+    StockPorSaldos decimal(18,4),
+    CYE_GenerarLotes varchar(30),
+    CH_PIEZAS bit,
+    UBICA_DEFECTO varchar(50),
+    CodArticuloPalet varchar(20),
+    EAN_FABRICANTE2 varchar(50),
+    ETI_EAN_PRE_PESO decimal(18,4),
+    ALBC_FICHA_CALIDAD varchar(50),
+    N_ETI_RECEPCION int,
+    ETIQUETA varchar(50),
+    RANGO varchar(50),
+    PRECIO_VENTA decimal(18,4),
+    UD_PROD decimal(18,4),
+    CYE_CriterioCambioLote decimal(18,4),
+    N_ETI_EXPE int,
+    ART_FACTURACION varchar(50),
+    AlbVLineaPorCadaUd decimal(18,4),
+    PRIMARY KEY (Cod_Articulo)
+);
+
+CREATE TABLE ContratosCab (
+    IdContrato int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Contrato varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    CodTercero varchar(20),
+    Estado varchar(20),
+    EsCompra bit,
+    VigenteHasta datetime,
+    VigenteDesde datetime,
+    DocumentoGenerar varchar(50),
+    Tarifa varchar(50),
+    Moneda varchar(5)
+);
+
+CREATE TABLE ContratosLin (
+    IdContrato int NOT NULL,
+    Linea int NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PrecioMon decimal(18,4),
+    PDto1 decimal(18,4),
+    PDto2 decimal(18,4),
+    PDto3 decimal(18,4),
+    OriPrecio varchar(20),
+    CodArticulo varchar(20),
+    Orden int,
+    Concepto varchar(100),
+    Descripcion varchar(100),
+    CantidadEstimada decimal(18,4),
+    UdPrecio decimal(18,4),
+    PrecioNetoEur decimal(18,4),
+    ImporteEur decimal(18,4),
+    IdRen int,
+    PRIMARY KEY (IdContrato, Linea)
+);
+
+CREATE TABLE ContratosRenova (
+    IdRen int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    VigenteHasta datetime,
+    VigenteDesde datetime
+);
+
+CREATE TABLE ContratosTarifa (
+    Contrato varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Contrato)
+);
+
+CREATE TABLE ContratosTipos (
+    IdTipo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Tipo varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE DocLineasCalc (
+    CodLineaCalc varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (CodLineaCalc)
+);
+
+CREATE TABLE D_NEXUS_CAMPOS_EXP (
+    TABLA varchar(50),
+    CAMPO_STR varchar(50)
+);
+
+CREATE TABLE EDI_Casacion (
+    IdCasacion int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Fecha datetime
+);
+
+CREATE TABLE EDI_CasacionSGI (
+    IdCasacion int,
+    CO_PACKLIST_ID int
+);
+
+CREATE TABLE EDI_RecAdvCab (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    IdCasacion int,
+    IdCabecera int,
+    FechaRec datetime,
+    NumAlbaran int,
+    NumPedido int
+);
+
+CREATE TABLE EDI_RecAdvCan (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE EDI_RecAdvEmb (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE EDI_RecAdvLin (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    IdCabecera int,
+    CANTACEPTADA varchar(50),
+    RefCliente varchar(50),
+    Ean varchar(20)
+);
+
+CREATE TABLE EDI_RecAdvObs (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    IdCabecera int
+);
+
+CREATE TABLE ELEM_PROC (
+    ID varchar(20) NOT NULL,
+    PRIMARY KEY (ID)
+);
+
+CREATE TABLE ELEM_RECEPCION (
+    ID varchar(20) NOT NULL,
+    Destino varchar(50),
+    COD_ARTICULO varchar(20),
+    COD_PEDIDO_VENTA varchar(20),
+    COD_PALET varchar(20),
+    PrecioVenta decimal(18,4),
+    LinPedidoCompra int,
+    Origen varchar(50),
+    CODCAJA varchar(20),
+    LIN_PEDIDO int,
+    Cantidad decimal(18,4),
+    PRECIO_COMPRA decimal(18,4),
+    COD_UBICACION varchar(20),
+    CodPedidoCompra varchar(20),
+    TARA decimal(18,4),
+    Fecha datetime,
+    NUM_BULTOS int,
+    Lote2Origen varchar(30),
+    Marca varchar(50),
+    PESO_BRUTO decimal(18,4),
+    Estado varchar(20),
+    FechaVenta datetime,
+    FECHA_PROD datetime,
+    FECHA_ENTRADA datetime,
+    IdContainer int,
+    Contador int,
+    despiece varchar(50),
+    OrigenDetalle varchar(50),
+    FECHA_UBICA datetime,
+    COD_CORTO varchar(20),
+    Orden int,
+    Crotal varchar(20),
+    FECHA_MATANZA datetime,
+    Lote varchar(30),
+    PAIS_ORIGEN varchar(50),
+    PAIS_CRIANZA varchar(50),
+    NRS_MATADERO varchar(50),
+    COD_CLIENTE varchar(20),
+    Provisional bit,
+    CantidadCalculo decimal(18,4),
+    ID_INICIAL varchar(20),
+    CODIGO_REMOTO varchar(20),
+    CH_FINALIZADO bit,
+    TipoRegistro varchar(20),
+    FechaEnvasado datetime,
+    ParteOrigen varchar(50),
+    LOTE2 varchar(30),
+    NumPalets int,
+    FECHA_CAD datetime,
+    FechaBloqueo datetime,
+    UsuBloqueo varchar(50),
+    LoteOrigen varchar(30),
+    PROVEEDOR varchar(50),
+    PRECIO_ALMACEN decimal(18,4),
+    LoteDestino varchar(30),
+    Fecha_Escaner datetime,
+    Crotal_Propio varchar(50),
+    Tipo_Or varchar(20),
+    CantidadDestino decimal(18,4),
+    Ud varchar(50),
+    FECHAREC datetime,
+    ParteDestino varchar(50),
+    COD_PEDIDO varchar(20),
+    PRIMARY KEY (ID)
+);
+
+CREATE TABLE Expedientes (
+    Expediente varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    CtaInversionEnCurso varchar(50),
+    PRIMARY KEY (Expediente)
+);
+
+CREATE TABLE ExpedientesTipos (
+    TipoExp varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (TipoExp)
+);
+
+CREATE TABLE LiqCab (
+    CodigoLiq varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Serie varchar(10),
+    TipoLiq varchar(20),
+    PRIMARY KEY (CodigoLiq)
+);
+
+CREATE TABLE LiqLin (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE LiqTipos (
+    TipoLiq varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    TipoDoc varchar(20),
+    EsCompra bit,
+    SqlTerceros text,
+    PRIMARY KEY (TipoLiq)
+);
+
+CREATE TABLE Mat_Tipos (
+    Tipo varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Tipo)
+);
+
+CREATE TABLE MRP_Cab (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Fecha datetime,
+    Desde datetime,
+    Hasta datetime,
+    FechaCalculo datetime,
+    Estado varchar(20)
+);
+
+CREATE TABLE MRP_ConversionUds (
+    FactorConversion decimal(18,4),
+    CodArticulo varchar(20),
+    UdInicial varchar(50),
+    UdFinal varchar(50)
+);
+
+CREATE TABLE MRP_Formulas (
+    TipoFormula varchar(20) NOT NULL,
+    Formula varchar(50) NOT NULL,
+    Version varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Desde datetime,
+    Hasta datetime,
+    Cantidad decimal(18,4),
+    Ud varchar(50),
+    Estado varchar(20),
+    PRIMARY KEY (TipoFormula, Formula, Version)
+);
+
+CREATE TABLE MRP_FormulasLin (
+    TipoFormula varchar(20) NOT NULL,
+    Formula varchar(50) NOT NULL,
+    Version varchar(50) NOT NULL,
+    Linea int NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    TipoLinea varchar(20),
+    CodArticulo varchar(20),
+    Orden int,
+    DiasMadMin int,
+    DiasMadMax int,
+    DiasVacioMin int,
+    DiasVacioMax int,
+    Prioridad varchar(50),
+    PlantillaLotes varchar(30),
+    PorcReparto decimal(18,4),
+    Cantidad_IN decimal(18,4),
+    Ud_IN decimal(18,4),
+    Cantidad_OUT decimal(18,4),
+    Ud_OUT decimal(18,4),
+    PRIMARY KEY (TipoFormula, Formula, Version, Linea)
+);
+
+CREATE TABLE MRP_FormulasTipos (
+    TipoFormula varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (TipoFormula)
+);
+
+CREATE TABLE MRP_Lin (
+    Id int NOT NULL,
+    CodArticulo varchar(20) NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    STOCKMIN decimal(18,4),
+    Orden int,
+    StockInicial decimal(18,4),
+    Ud varchar(50),
+    PRIMARY KEY (Id, CodArticulo)
+);
+
+CREATE TABLE MRP_Mov (
+    Id int NOT NULL,
+    CodArticulo varchar(20) NOT NULL,
+    Movimiento int NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    TipoMov varchar(20),
+    Saldo decimal(18,4),
+    Cantidad decimal(18,4),
+    Ud varchar(50),
+    CantidadFalta decimal(18,4),
+    CantidadComprar decimal(18,4),
+    Fecha datetime,
+    Orden int,
+    Documento varchar(50),
+    CodTercero varchar(20),
+    DiasRetrasoSug int,
+    PRIMARY KEY (Id, CodArticulo, Movimiento)
+);
+
+CREATE TABLE MRP_Produccion (
+    Fecha datetime,
+    TipoFormula varchar(20),
+    Formula varchar(50),
+    Version varchar(50),
+    Cantidad decimal(18,4),
+    Ud varchar(50)
+);
+
+CREATE TABLE MRP_Stock (
+    CodArticulo varchar(20),
+    Cantidad decimal(18,4),
+    Ud varchar(50)
+);
+
+CREATE TABLE MV_Calidad (
+    Crotal varchar(20),
+    FechaMatanza datetime
+);
+
+CREATE TABLE MV_Ritos (
+    Rito varchar(12) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Rito)
+);
+
+CREATE TABLE MV_Tarifas (
+    IdTarifa int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Tarifa varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE MV_TarifasParametros (
+    Parametro varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Valor text,
+    PRIMARY KEY (Parametro)
+);
+
+CREATE TABLE MV_TarifasParametrosH (
+    IdParametro int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime
+);
+
+CREATE TABLE MV_TarifasPrecios (
+    IdPrecio int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    ValidoHasta datetime,
+    ValidoDesde datetime,
+    PrecioEur decimal(18,4)
+);
+
+CREATE TABLE MV_TarifasTipos (
+    IdTipoTarifa int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TipoTarifa varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime
+);
+
+CREATE TABLE MV_TiposClasifColor (
+    Tipo varchar(20),
+    CODIGO varchar(20)
+);
+
+CREATE TABLE MV_TiposClasifEdad (
+    Tipo varchar(20),
+    CODIGO varchar(20)
+);
+
+CREATE TABLE MV_TiposClasifGrasa (
+    Tipo varchar(20),
+    CODIGO varchar(20)
+);
+
+CREATE TABLE PERSONAL (
+    Cod_Pesonal varchar(5) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    COD_PERSONAL varchar(20) NOT NULL,
+    APELLIDOS varchar(50),
+    CH_OPERARIO bit,
+    CH_DESHUESADOR bit,
+    CH_AGENTE bit,
+    CH_REPARTIDOR bit,
+    VEHICULO varchar(50),
+    PRIMARY KEY (COD_PERSONAL)
+);
+
+CREATE TABLE PR_Clasificadores (
+    Clasificador varchar(10) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Clasificador)
+);
+
+CREATE TABLE PR_Productividad (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    FechaSql datetime,
+    Fecha datetime,
+    Usuario varchar(20),
+    Equipo varchar(50),
+    CodArticulo varchar(20),
+    Familia varchar(50),
+    Ud varchar(50),
+    Peso decimal(18,4)
+);
+
+CREATE TABLE P_InventarioCajas (
+    IdCaja int NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    IdTorre int,
+    PosTorre int,
+    IdElemento varchar(20),
+    DestinoFinal varchar(50),
+    FechaAsignacion datetime,
+    CajasTorre int,
+    PRIMARY KEY (IdCaja)
+);
+
+CREATE TABLE P_LineasProduccion (
+    LineaProduccion varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (LineaProduccion)
+);
+
+CREATE TABLE P_Lotes (
+    IdLote int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Lote varchar(15) NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+CREATE TABLE P_LotesBloqueados (
+    IdLoteBloqueado int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Lote varchar(30) NOT NULL,
+    CodArticulo varchar(20) NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+CREATE TABLE P_LotesCriterios (
+    IdCriterio int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Criterio varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    CondicionMantenerLote text,
+    CondicionCambiarLote text,
+    CamposIguales text
+);
+
+CREATE TABLE P_LotesEncolados (
+    IdEncolado int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Encolado varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    FechaEnvio datetime
+);
+
+CREATE TABLE P_LotesTipos (
+    TipoLote varchar(10) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (TipoLote)
+);
+
+CREATE TABLE P_Maquinas (
+    Maquina varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    IP varchar(50),
+    LineaProduccion varchar(50),
+    ArchivoDatos varchar(100),
+    PRIMARY KEY (Maquina)
+);
+
+CREATE TABLE P_MotivosBloqueoLotes (
+    IdMotivo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Motivo varchar(50) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE P_Ordenacion (
+    TipoCliente varchar(20),
+    cliente varchar(50),
+    Centro varchar(50),
+    CodArticulo varchar(20),
+    Orden int
+);
+
+CREATE TABLE P_OrdenProd (
+    OrdenProd varchar(50),
+    Nombre varchar(100),
+    Fecha datetime
+);
+
+CREATE TABLE P_OrdenProdPt (
+    OrdenProd varchar(50) NOT NULL,
+    Plantilla varchar(50) NOT NULL,
+    Fase varchar(50) NOT NULL,
+    Linea int NOT NULL,
+    Detalle varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    CodArticulo varchar(20),
+    OrdenTrabajo varchar(50),
+    Unidades decimal(18,4),
+    FechaEntrega datetime,
+    Orden int,
+    FechaGeneracionPalets datetime,
+    TipoCliente varchar(20),
+    Cliente varchar(50),
+    Centro varchar(50),
+    CodPedido varchar(20),
+    LineaPedido varchar(50),
+    LineaProduccion varchar(50),
+    Estado varchar(20),
+    Pales varchar(50),
+    Cajas int,
+    Peso_kg decimal(18,4),
+    Linea_OT int,
+    Recursos varchar(50),
+    Personas varchar(50),
+    kg_Minuto decimal(18,4),
+    PalesPedido varchar(50),
+    PalesPrevision varchar(50),
+    CajasPedido int,
+    CajasPrevision int,
+    UdPedido varchar(50),
+    UdPrevision varchar(50),
+    kgPedido decimal(18,4),
+    kgPrevision decimal(18,4),
+    Origen varchar(50),
+    Destino varchar(50),
+    PRIMARY KEY (OrdenProd, Plantilla, Fase, Linea, Detalle)
+);
+
+CREATE TABLE P_OrdenTrabajo (
+    OrdenTrabajo varchar(50),
+    Estado varchar(20),
+    LineaProduccion varchar(50),
+    CodArticulo varchar(20)
+);
+
+CREATE TABLE P_PaletsAut (
+    IdPalet int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    SSCC varchar(18) NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    CodPedido varchar(20),
+    LineaProduccionPlan varchar(50),
+    Estado varchar(20),
+    NumCajasFinales int,
+    FechaEntrega datetime,
+    LineaProduccion varchar(50),
+    OrdenProd varchar(50),
+    Orden int,
+    NumCajasPrevistas int,
+    CajasVacias int,
+    Id int
+);
+
+CREATE TABLE P_PaletsAutLin (
+    IdLinea int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+CREATE TABLE P_Procesos (
+    Proceso varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    TipoTr varchar(20),
+    PRIMARY KEY (Proceso)
+);
+
+CREATE TABLE P_ProcesosPantallas (
+    TipoPantalla varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (TipoPantalla)
+);
+
+CREATE TABLE P_PuntosDecision (
+    CodPunto varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    DestinoPlcDefecto varchar(50),
+    PRIMARY KEY (CodPunto)
+);
+
+CREATE TABLE P_PuntosDecisionLin (
+    CodPunto varchar(20) NOT NULL,
+    DestinoFinal varchar(50) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    DestinoPlc varchar(50),
+    PRIMARY KEY (CodPunto, DestinoFinal)
+);
+
+CREATE TABLE P_Restricciones (
+    IdRestriccion int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Restriccion varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE P_RestriccionesTipos (
+    TipoRestriccion varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (TipoRestriccion)
+);
+
+CREATE TABLE P_TiposAnimal (
+    TipoAnimal varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (TipoAnimal)
+);
+
+CREATE TABLE P_TiposMaquinas (
+    TipoMaquina varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (TipoMaquina)
+);
+
+CREATE TABLE P_TiposRegistros (
+    TipoRegistro varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (TipoRegistro)
+);
+
+CREATE TABLE P_TiposTransformacion (
+    TipoTr varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (TipoTr)
+);
+
+CREATE TABLE P_TurnosProduccion (
+    TurnoProd varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (TurnoProd)
+);
+
+CREATE TABLE P_ZonasProduccion (
+    ZonaProd varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (ZonaProd)
+);
+
+CREATE TABLE RH_AccesosDet (
+    IdAcceso int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Productor varchar(50),
+    Fecha datetime,
+    Hora datetime,
+    Origen varchar(50),
+    Estado varchar(20),
+    IdJornada int,
+    FechaJornada datetime
+);
+
+CREATE TABLE RH_ERRORES (
+    IdError int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE RH_Estructuras (
+    Estructura varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    Padre varchar(50),
+    Orden int,
+    PRIMARY KEY (Estructura)
+);
+
+CREATE TABLE RH_Inspecciones (
+    IdInspeccion int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Productor varchar(50),
+    Fecha datetime,
+    Hora datetime,
+    Origen varchar(50)
+);
+
+CREATE TABLE RH_JORNADAS (
+    IdJornada int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Empleado varchar(50),
+    Fecha datetime,
+    NombreCompleto varchar(100),
+    Mando varchar(50),
+    Estructura varchar(50),
+    Plaza varchar(50),
+    Calendario varchar(50),
+    CalendarioDesde datetime,
+    CalendarioHasta datetime,
+    CalendarioJornada varchar(50),
+    Estado varchar(20),
+    TipoJornada varchar(20),
+    CalendarioTipo varchar(50),
+    Motivo varchar(50),
+    TipoMotivo varchar(20),
+    errores varchar(50),
+    AccesoEntrada datetime,
+    AccesoSalida datetime,
+    TEMPERATURA decimal(18,4),
+    NumTramos int,
+    MarcajeEntrada datetime,
+    MarcajeSalida datetime,
+    HorasJornada decimal(18,4),
+    HorasDescanso decimal(18,4),
+    NumDescansos int,
+    Origen varchar(50),
+    EmpleadoManipula varchar(50),
+    FechaManipula datetime,
+    MotivoManipula varchar(50),
+    HorasBolsa decimal(18,4)
+);
+
+CREATE TABLE RH_JornadasAccesos (
+    IdJornAcc int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE RH_JornadasIncidencias (
+    IdJornInc int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE RH_JornadasMarcajes (
+    IdJornMarc int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE RH_JornadasSolicitudes (
+    IdJornSol int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE RH_MarcajesDet (
+    IdMarcaje int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Productor varchar(50),
+    Fecha datetime,
+    Hora datetime,
+    Origen varchar(50),
+    Estado varchar(20)
+);
+
+CREATE TABLE RH_TarjetasPrestamo (
+    IdPrestamo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    EmpleadoPrestamo varchar(50),
+    Empleado varchar(50),
+    FechaPrestamo datetime,
+    FechaDevolucion datetime
+);
+
+CREATE TABLE RH_TERMINALES (
+    Terminal int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE TbAlbVObs (
+    CodPedido varchar(20),
+    Observacion text
+);
+
+CREATE TABLE TbArtClasificacion (
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TbArtGrupos (
+    Grupo varchar(50),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TbArtGruposElem (
+    COD_ARTICULO varchar(20),
+    Grupo varchar(50),
+    Nombre varchar(100)
+);
+
+CREATE TABLE TbControlTiempos (
+    FechaFin datetime,
+    ID int,
+    FechaInicio datetime,
+    CreadoPuesto varchar(50),
+    Horas decimal(18,4),
+    FechaAnulacion datetime,
+    Grupo varchar(50),
+    Operario varchar(50),
+    OPERACION varchar(50),
+    Observacion text,
+    CreadoPor varchar(50),
+    CreadoFecha datetime
+);
+
+CREATE TABLE TbControlTiemposOperaciones (
+    tarea varchar(50),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TbDesgloseObs (
+    ObsDesglose varchar(50),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TbEtapas (
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TbPartidas (
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100),
+    FechaCierre datetime,
+    FechaFin datetime,
+    FechaAnulacion datetime
+);
+
+CREATE TABLE TbProcesos (
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TbProcesosEtapas (
+    Etapa varchar(50),
+    Proceso varchar(50)
+);
+
+CREATE TABLE TbSqlActualizacion (
+    CODIGO varchar(20),
+    FechaEjecucion datetime,
+    DESCRIPCION varchar(100),
+    InstruccionSql varchar(50)
+);
+
+CREATE TABLE TbTareas (
+    ID int,
+    Estado varchar(20),
+    AnuladoPor varchar(50),
+    FechaAnulacion datetime,
+    FECHA datetime,
+    TAREA varchar(50),
+    DESCRIPCION varchar(100),
+    DE varchar(50),
+    PARA varchar(50),
+    FECHAPREVINI datetime,
+    FECHAPREVFIN datetime,
+    FECHAREALINI datetime,
+    FECHAREALFIN datetime,
+    OBSERVACION text
+);
+
+CREATE TABLE TbTemporizadorTareas (
+    tarea varchar(50),
+    DESCRIPCION varchar(100),
+    Ciclos int
+);
+
+CREATE TABLE TB_ACABADOS (
+    COD_ACABADO varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_ALBC_CAB (
+    COD_PEDIDO varchar(22) NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    Modificado_Por varchar(20),
+    Fecha_Ult_Mod datetime,
+    Anulado_Por varchar(20),
+    Fecha_Anulacion datetime,
+    Observaciones text,
+    COD_TERCERO varchar(20),
+    FECHA_CIERRE datetime,
+    COD_PEDIDO_ORI varchar(20),
+    REF_TERCERO varchar(50),
+    EJERCICIO varchar(4),
+    FECHA_ENTREGA datetime,
+    IdContrato int,
+    NUMERO int,
+    Estado varchar(20),
+    Serie varchar(10),
+    RegIva varchar(50),
+    DIVISA varchar(5),
+    Nombre varchar(100),
+    COD_FRA varchar(20),
+    Fecha_Conform datetime,
+    CONFORMADO_POR varchar(50),
+    Empresa varchar(20),
+    DELEGACION varchar(10),
+    CAMBIO_PTS decimal(18,4),
+    CAMBIO_EUR decimal(18,4),
+    TIPO_IRPF varchar(20),
+    P_DESC decimal(18,4),
+    BASE_DIV decimal(18,4),
+    IVA_DIV decimal(18,4),
+    COD_CENTRO varchar(20),
+    TIPO_TERCERO varchar(20),
+    KGS decimal(18,4),
+    BASE_EUR decimal(18,4),
+    Almacen varchar(50),
+    DEPARTAMENTO varchar(50),
+    FIRMAS_PTES_APR text,
+    G_NIF varchar(50),
+    G_RAZON_SOCIAL varchar(50),
+    EmailUsuario varchar(100),
+    EmailFecha datetime,
+    Expediente varchar(50),
+    Tarifa varchar(50),
+    TIPO varchar(20),
+    PRIMARY KEY (COD_PEDIDO)
+);
+
+CREATE TABLE TB_ALBC_DET (
+    CodPedido varchar(20),
+    Tipo varchar(20),
+    elemento varchar(50)
+);
+
+CREATE TABLE TB_ALBC_LIN (
+    COD_PEDIDO varchar(20) NOT NULL,
+    NUM_LINEA int NOT NULL,
+    UD_REAL decimal(18,4),
+    KG_REAL decimal(18,4),
+    COD_ARTICULO varchar(20),
+    PRECIO_DIV decimal(18,4),
+    UDS decimal(18,4),
+    KGS decimal(18,4),
+    CONCEPTO varchar(100),
+    TIPO_PRECIO varchar(20),
+    TIPO_IVA varchar(20),
+    CENTRO_COSTE varchar(20),
+    CodIva varchar(20),
+    PRECIO_PTS decimal(18,4),
+    PRECIO_EUR decimal(18,4),
+    UD_INI decimal(18,4),
+    KG_INI decimal(18,4),
+    P_DESC1 decimal(18,4),
+    P_DESC2 decimal(18,4),
+    P_DESC3 decimal(18,4),
+    BASE_DIV decimal(18,4),
+    IVA_DIV decimal(18,4),
+    DESCRIPCION varchar(100),
+    BASE_EUR decimal(18,4),
+    PRIMARY KEY (COD_PEDIDO, NUM_LINEA)
+);
+
+CREATE TABLE TB_ALBC_RES (
+    COD_PEDIDO varchar(20),
+    LINEA int,
+    RegIva varchar(50),
+    CodIva varchar(20),
+    TIPO_IVA varchar(20),
+    TIPO_IRPF varchar(20),
+    DIVISA varchar(5),
+    BRUTO_DIV decimal(18,4),
+    DESCL_DIV decimal(18,4),
+    DESCC_DIV decimal(18,4),
+    BASE_DIV decimal(18,4),
+    IVA_DIV decimal(18,4),
+    IRPF_DIV decimal(18,4),
+    TOTAL_DIV decimal(18,4),
+    BRUTO_PTS decimal(18,4),
+    DESCL_PTS decimal(18,4),
+    DESCC_PTS decimal(18,4),
+    BASE_PTS decimal(18,4),
+    IVA_PTS decimal(18,4),
+    IRPF_PTS decimal(18,4),
+    TOTAL_PTS decimal(18,4),
+    BRUTO_EUR decimal(18,4),
+    DESCL_EUR decimal(18,4),
+    DESCC_EUR decimal(18,4),
+    BASE_EUR decimal(18,4),
+    IVA_EUR decimal(18,4),
+    IRPF_EUR decimal(18,4),
+    TOTAL_EUR decimal(18,4),
+    UDS decimal(18,4),
+    KGS decimal(18,4)
+);
+
+CREATE TABLE TB_ALBV_CAB_BUZON (
+    Observaciones text,
+    COD_PEDIDO varchar(20),
+    FECHA_PEDIDO datetime,
+    FECHA_ENTREGA datetime,
+    REF_PEDIDO varchar(50),
+    DIVISA varchar(5),
+    COD_TERCERO varchar(20),
+    COD_CENTRO varchar(20),
+    TIPO_TERCERO varchar(20),
+    PORC_DTO1 decimal(18,4),
+    DELEGACION varchar(10)
+);
+
+CREATE TABLE TB_ALBV_LIN_BUZON (
+    LINEA int,
+    COD_PEDIDO varchar(20),
+    COD_ARTICULO varchar(20),
+    CONCEPTO varchar(100),
+    DESCRIPCION varchar(100),
+    UD varchar(50),
+    KG decimal(18,4),
+    PRECIO decimal(18,4),
+    PORC_DTO_LIN decimal(18,4)
+);
+
+CREATE TABLE TB_ALBV_PALETP_CAB (
+    palet varchar(50),
+    COD_PEDIDO varchar(20),
+    Grupo varchar(50),
+    ENVASE varchar(50)
+);
+
+CREATE TABLE TB_ALBV_PALETP_LIN (
+    COD_PEDIDO varchar(20),
+    palet varchar(50),
+    COD_ARTICULO varchar(20),
+    CONCEPTO varchar(100),
+    ENVASE varchar(50),
+    LINEA_ALB int,
+    UDS decimal(18,4),
+    uds_pedido decimal(18,4)
+);
+
+CREATE TABLE TB_ALBV_RES (
+    COD_PEDIDO varchar(20),
+    LINEA int,
+    RegIva varchar(50),
+    CodIva varchar(20),
+    TIPO_IVA varchar(20),
+    TIPO_RE varchar(20),
+    BRUTO decimal(18,4),
+    TIPO_DESC1 varchar(20),
+    DESC1 decimal(18,4),
+    DESC2 decimal(18,4),
+    DESCUENTO decimal(18,4),
+    DTO_CAB decimal(18,4),
+    DTO_LIN decimal(18,4),
+    base decimal(18,4),
+    iva decimal(18,4),
+    re decimal(18,4),
+    Importe decimal(18,4),
+    IVASD decimal(18,4),
+    RESD decimal(18,4),
+    UDS decimal(18,4),
+    KGS decimal(18,4),
+    BRUTO_PTS decimal(18,4),
+    DESC_PTS decimal(18,4),
+    BASE_PTS decimal(18,4),
+    IVA_PTS decimal(18,4),
+    RE_PTS decimal(18,4),
+    TOTAL_PTS decimal(18,4),
+    BRUTO_EUR decimal(18,4),
+    DESC_EUR decimal(18,4),
+    BASE_EUR decimal(18,4),
+    IVA_EUR decimal(18,4),
+    RE_EUR decimal(18,4),
+    TOTAL_EUR decimal(18,4),
+    KG_SERV decimal(18,4)
+);
+
+CREATE TABLE TB_ALBV_TIPOS_CHECK (
+    TIPO_CHECK varchar(20),
+    FMT_ALBV varchar(50)
+);
+
+CREATE TABLE TB_ALB_MODIFICACION (
+    DESCRIPCION varchar(100),
+    CODIGO varchar(20)
+);
+
+CREATE TABLE TB_ALMACEN_MOV (
+    elemento varchar(50),
+    Fecha datetime,
+    Origen varchar(50),
+    Destino varchar(50),
+    Puesto varchar(3),
+    CodPedidoDepo varchar(20)
+);
+
+CREATE TABLE TB_ALM_MOV (
+    ID varchar(20),
+    COD_ARTICULO varchar(20),
+    Destino varchar(50),
+    TARA decimal(18,4),
+    NETO decimal(18,4),
+    piezas int,
+    Lote varchar(30),
+    FECHA datetime,
+    ORIGEN varchar(50),
+    PEDIDO varchar(50),
+    FECHA_CREA datetime,
+    USUARIO varchar(20),
+    ALBARAN varchar(50),
+    TERCERO varchar(50),
+    TIPO_MOV varchar(20)
+);
+
+CREATE TABLE TB_ALM_SALDOS (
+    UBICACION varchar(50),
+    COD_ARTICULO varchar(20),
+    KG_NETO decimal(18,4)
+);
+
+CREATE TABLE TB_ARCHIVOS_EXP (
+    CODIGO varchar(20),
+    ARCHIVO_DESTINO varchar(100),
+    Nombre varchar(100),
+    Tipo varchar(20),
+    CAMPOS1 text,
+    tablas varchar(50),
+    RELACION varchar(50),
+    Orden int,
+    CAMPOS_INDICE text,
+    LONGITUDES varchar(50),
+    ALINEACIONES varchar(50),
+    SEP_CAMPOS varchar(50),
+    SEP_DECIMAL varchar(50),
+    Formatos varchar(50),
+    ACCION_OK varchar(50),
+    SUBSECCION varchar(50),
+    Condicion text,
+    CAMPOS2 text,
+    CAMPOS3 text
+);
+
+CREATE TABLE TB_ART_CLASES (
+    Clase varchar(10) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Clase)
+);
+
+CREATE TABLE TB_ART_CODESTAD (
+    COD_ARTICULO varchar(20),
+    COD_EST1 varchar(20),
+    COD_EST2 varchar(20),
+    COD_EST3 varchar(20),
+    COD_EST4 varchar(20),
+    Estado varchar(20)
+);
+
+CREATE TABLE TB_ART_CUARTEO (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ArticuloPadre varchar(50) NOT NULL,
+    ArticuloHijo1 varchar(50) NOT NULL,
+    ArticuloHijo2 varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE TB_ART_RANGOS (
+    RANGO varchar(50),
+    Nombre varchar(100),
+    Orden int
+);
+
+CREATE TABLE TB_ART_RANGOS_LIN (
+    CODIGO varchar(20),
+    Nombre varchar(100),
+    ARTICULO varchar(50),
+    RANGO varchar(50),
+    PESO_HASTA decimal(18,4)
+);
+
+CREATE TABLE TB_ART_SUSTITUTIVOS (
+    COD_ARTICULO varchar(20) NOT NULL,
+    COD_SUSTITUTIVO varchar(20) NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (COD_ARTICULO, COD_SUSTITUTIVO)
+);
+
+CREATE TABLE TB_ART_TIPICOS (
+    COD_TERCERO varchar(20),
+    COD_CENTRO varchar(20),
+    TIPO_TERCERO varchar(20),
+    COD_ARTICULO varchar(20),
+    CONCEPTO varchar(100)
+);
+
+CREATE TABLE TB_ART_TIPOS (
+    Tipo varchar(10) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Tipo)
+);
+
+CREATE TABLE TB_ART_TIPOS_AUX (
+    TipoAux varchar(10) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (TipoAux)
+);
+
+CREATE TABLE TB_ART_TIPOS_ESCANDALLO (
+    TipoEsc varchar(10) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (TipoEsc)
+);
+
+CREATE TABLE TB_BANCOS (
+    SALDO_MAXIMO decimal(18,4),
+    COD_BANCO varchar(20)
+);
+
+CREATE TABLE TB_BASCULAS (
+    Puesto varchar(3) NOT NULL,
+    Bascula varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    TIPO_BASCULA varchar(20),
+    Puerto int,
+    Configuracion varchar(50),
+    Milisegundos varchar(50),
+    TipoRegistro varchar(20),
+    PRIMARY KEY (Puesto, Bascula)
+);
+
+CREATE TABLE TB_BASCULAS_TIPOS (
+    Tipo_Bascula varchar(15) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (Tipo_Bascula)
+);
+
+CREATE TABLE TB_BIZERBA_EQUIV (
+    COD_ARTICULO varchar(20),
+    COD_BIZERBA varchar(20)
+);
+
+CREATE TABLE TB_CABFACT (
+    COD_FACTURA varchar(20),
+    COD_TERCERO varchar(20),
+    TOTAL_DIV decimal(18,4),
+    TIPO_TERCERO varchar(20),
+    FORMA_COBRO_PREV varchar(50),
+    P_DESC1 decimal(18,4),
+    DESCUENTO decimal(18,4),
+    DEL_TERCERO varchar(50),
+    BASE_DIV decimal(18,4),
+    RAZON_SOCIAL varchar(100),
+    IMPORTE_PENDIENTE decimal(18,4),
+    CH_COBROS_PENDIENTES bit,
+    TIPO_DOC varchar(20),
+    NUMEROD int,
+    Fecha datetime,
+    Estado varchar(20),
+    REF_PEDIDO varchar(50),
+    REF_ALBARAN varchar(50),
+    DIVISA varchar(5),
+    VENCIMIENTO_PREV datetime,
+    P_DESC2 decimal(18,4),
+    EDI_FECHA datetime,
+    ALBARAN_ORI varchar(50),
+    Serie varchar(10),
+    Observacion text,
+    COD_PEDIDO_ORI varchar(20),
+    NC_TERCERO varchar(50),
+    NC_SECCION varchar(50),
+    BRUTO_DIV decimal(18,4),
+    IVA_DIV decimal(18,4),
+    RE_DIV decimal(18,4),
+    P_ENTREGADO decimal(18,4),
+    P_CAMBIO decimal(18,4),
+    NUMERO int,
+    IMP_P_VERDE decimal(18,4),
+    MEDIO_COBRO_PREV varchar(50),
+    VENCIMIENTO_REAL datetime,
+    IMP_P_VERDE_DIV decimal(18,4),
+    FACTURADO_HASTA datetime,
+    INTRA_CODENTA varchar(50)
+);
+
+CREATE TABLE TB_CABFACTC (
+    P_DESC1 decimal(18,4),
+    COD_FACTURA varchar(20),
+    FORMA_COBRO_PREV varchar(50)
+);
+
+CREATE TABLE TB_CABLIQ (
+    COD_LIQ varchar(20),
+    CH_EXPORTADO bit,
+    TipoMat varchar(20),
+    DIVISA varchar(5),
+    CAMBIO_PTS decimal(18,4),
+    CAMBIO_EUR decimal(18,4),
+    PORC_RETENCION decimal(18,4),
+    PORC_IVA decimal(18,4),
+    P_DTO decimal(18,4),
+    IMPORTE_BRUTO decimal(18,4),
+    IMPORTE_DTO decimal(18,4),
+    IMPORTE_BASE decimal(18,4),
+    RETENCION decimal(18,4),
+    CUOTA_IVA decimal(18,4),
+    BASE_PTS decimal(18,4),
+    BASE_EUR decimal(18,4),
+    RET_PTS decimal(18,4),
+    RET_EUR decimal(18,4),
+    IVA_PTS decimal(18,4),
+    IVA_EUR decimal(18,4),
+    PTE_PAGO decimal(18,4),
+    ID_PAGO int,
+    TTE_ALBC varchar(50),
+    COD_TERCERO varchar(20),
+    PARTIDA varchar(50),
+    FECHA_COMPRA datetime,
+    FECHA_MATANZA datetime,
+    BASE decimal(18,4),
+    RET decimal(18,4),
+    IVA decimal(18,4),
+    KG_VIVO decimal(18,4),
+    KG_CANAL decimal(18,4),
+    COMPRA_VIVO varchar(50),
+    TTE_BASE_EUR decimal(18,4)
+);
+
+CREATE TABLE TB_CAJAS (
+    COD_CAJA varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_CALIDAD (
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_CALIDAD_ALBC (
+    COD_PEDIDO varchar(20),
+    NUM_LINEA int,
+    APTO bit,
+    CONCEPTO varchar(100),
+    COD_ARTICULO varchar(20),
+    Valor text,
+    UDS decimal(18,4),
+    KGS decimal(18,4),
+    Observacion text
+);
+
+CREATE TABLE TB_CALIDAD_CONC (
+    VAL_DEFECTO varchar(50),
+    CONCEPTO varchar(100),
+    DESCRIPCION varchar(100),
+    TIPO_DATOS varchar(20),
+    VAL_VALIDO varchar(50),
+    VAL_NO_VALIDO varchar(50),
+    SOLO_INDICADOS bit
+);
+
+CREATE TABLE TB_CALIDAD_LIN (
+    CONCEPTO varchar(100),
+    OBLIGATORIO varchar(50),
+    CODIGO varchar(20),
+    ORDEN int
+);
+
+CREATE TABLE TB_CanalesEnvioDoc (
+    IdCanal int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Canal varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE TB_CENTROS (
+    COD_TERCERO varchar(20),
+    COD_CENTRO varchar(20),
+    COD_TIPO varchar(20),
+    Nombre varchar(100),
+    CDPOSTAL varchar(10),
+    ORDEN_RUTA int,
+    Ruta varchar(100),
+    PROVINCIA varchar(50),
+    DIRECCION varchar(100),
+    POBLACION varchar(100),
+    email varchar(100),
+    TARIFA varchar(50),
+    DIVISA varchar(5),
+    SIGLA varchar(50),
+    COD_PAIS varchar(20),
+    NUMERO int,
+    N_REG_SANITARIO varchar(30),
+    RESPONSABLE_EXPLO varchar(50),
+    DNI_EXPLO varchar(50),
+    Plataforma varchar(50),
+    FORMA_PAGO varchar(50),
+    AGENTE varchar(50),
+    WWW varchar(100),
+    COD_VERDE varchar(20),
+    ESTADO_PREDET varchar(50),
+    CH_APLICAR_TASAS bit,
+    DIA_PAGO int,
+    AGENTE2 varchar(50),
+    AGENTE3 varchar(50),
+    COMERCIAL_INT varchar(50),
+    C_IBAN varchar(50),
+    SIMPLIFICADA varchar(50),
+    EAN varchar(20),
+    FORM_FRAV varchar(50),
+    PORC_DESCUENTO decimal(18,4),
+    PORC_DTO_PP decimal(18,4),
+    TELEFONO1 varchar(20),
+    ESCALERA varchar(50),
+    PISO varchar(50),
+    LETRA varchar(50),
+    Pais varchar(4)
+);
+
+CREATE TABLE TB_CENTROS_CLI (
+    COD_TERCERO varchar(20),
+    EDI_EanComprador varchar(50),
+    EAN varchar(20),
+    EDI_EanReceptorMercancia varchar(50),
+    COD_CENTRO varchar(20),
+    COD_TIPO varchar(20),
+    DIVISA varchar(5),
+    TARIFA varchar(50)
+);
+
+CREATE TABLE TB_CENTROS_COSTE (
+    Centro_Coste varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Centro_Coste)
+);
+
+CREATE TABLE TB_CLASES_PESO (
+    ClasePeso varchar(20),
+    Descripcion varchar(100)
+);
+
+CREATE TABLE TB_CLASIFICACION (
+    CODIGO varchar(20)
+);
+
+CREATE TABLE TB_COBROS (
+    COD_FACTURA varchar(20),
+    ID_COBRO int,
+    Empresa varchar(20),
+    DELEGACION varchar(10),
+    Fecha datetime,
+    Importe decimal(18,4),
+    DIVISA varchar(5),
+    VENCIMIENTO datetime,
+    COD_CAJA varchar(20),
+    MEDIO_COBRO varchar(50),
+    COD_TERCERO varchar(20),
+    tercero varchar(50),
+    TIPO_TERCERO varchar(20),
+    CREADO_POR varchar(50),
+    CH_EXPORTADO bit
+);
+
+CREATE TABLE TB_COMPRAS_DEP (
+    DEPOSITO varchar(50),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_COMPRAS_OBS_LISTA (
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_CONDICIONES (
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_CONFIG (
+    Parametro varchar(50),
+    Tipo varchar(20),
+    Valor text,
+    DESCRIPCION varchar(100),
+    Perfil varchar(20),
+    Usuario varchar(20),
+    Puesto varchar(3)
+);
+
+CREATE TABLE TB_CONTADORES (
+    NUMERO int,
+    DESCRIPCION varchar(100),
+    Serie varchar(10),
+    MAXIMO int,
+    MINIMO int,
+    Tipo varchar(20),
+    Empresa varchar(20),
+    DELEGACION varchar(10),
+    EJERCICIO varchar(4)
+);
+
+CREATE TABLE TB_CONTADOR_ALFA (
+    bloqueo varchar(50),
+    ID int
+);
+
+CREATE TABLE TB_CREDITOS (
+    COD_TERCERO varchar(20),
+    Empresa varchar(20),
+    PTE_RECIBIR decimal(18,4),
+    TOTAL_RIESGO decimal(18,4),
+    seguro decimal(18,4),
+    IMP_CONCEDIDO decimal(18,4),
+    DIAS_PMC int,
+    IMPAGADO decimal(18,4)
+);
+
+CREATE TABLE TB_DELEGACIONES (
+    Empresa varchar(20) NOT NULL,
+    Delegacion varchar(10) NOT NULL,
+    Nombre_Delega varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    EAN varchar(20),
+    RAZON_SOCIAL varchar(100),
+    SIGLA varchar(50),
+    DIRECCION varchar(100),
+    COD_POSTAL varchar(20),
+    Localidad varchar(50),
+    NIF varchar(20),
+    REG_MERCANTIL varchar(50),
+    EAN2 varchar(50),
+    N_REG_SANITARIO varchar(30),
+    PRIMARY KEY (Empresa, Delegacion)
+);
+
+CREATE TABLE TB_DEPO_CAB (
+    COD_DEPO varchar(22) NOT NULL,
+    Usuario varchar(20),
+    Fecha_Crea datetime,
+    Observacion text,
+    TIPO_DOC varchar(20),
+    Estado varchar(20),
+    COD_TERCERO varchar(20),
+    Serie varchar(10),
+    COD_CENTRO varchar(20),
+    TIPO_TERCERO varchar(20),
+    Fecha datetime,
+    DIVISA varchar(5),
+    TIPO_DEPO varchar(20),
+    TIPO_MOV varchar(20),
+    Empresa varchar(20),
+    NUMERO int,
+    FECHA_FIN datetime,
+    DELEGACION varchar(10),
+    EJERCICIO varchar(4),
+    REF_TERCERO varchar(50),
+    TRANSPORTISTA varchar(50),
+    Conductor varchar(50),
+    NIF_CONDUCTOR varchar(50),
+    Matricula varchar(50),
+    TEMP_RECEPCION decimal(18,4),
+    TEMP_CONSERVACION decimal(18,4),
+    ENVASE_RECEPCION varchar(50),
+    ENVASE_CONSERVACION varchar(50),
+    UBICACION varchar(50),
+    DUA varchar(50),
+    COD_PAIS_EXP varchar(20),
+    PAIS_EXP varchar(50),
+    CIUDAD_EXP varchar(50),
+    COD_PAIS_ORI varchar(20),
+    PAIS_ORI varchar(50),
+    CIUDAD_ORI varchar(50),
+    COD_PAIS_DES varchar(20),
+    PAIS_DES varchar(50),
+    CIUDAD_DES varchar(50),
+    DOCUMENTACION varchar(50),
+    COD_CONDICIONES varchar(20),
+    Condiciones text,
+    BULTOS_DUA int,
+    BRUTO_DUA decimal(18,4),
+    NETO_DUA decimal(18,4),
+    VALOR_DUA_DIV decimal(18,4),
+    DIVISA_DUA varchar(50),
+    CAMBIO_DUA_EUR decimal(18,4),
+    VALOR_DUA_EUR decimal(18,4),
+    VALOR_SEGURO_DIV decimal(18,4),
+    DIVISA_SEGURO varchar(50),
+    CAMBIO_SEGURO_EUR decimal(18,4),
+    VALOR_SEGURO_EUR decimal(18,4),
+    VALOR_FLETE_DIV decimal(18,4),
+    DIVISA_FLETE varchar(50),
+    CAMBIO_FLETE_EUR decimal(18,4),
+    TipoPropietario varchar(20),
+    CodPropietario varchar(20),
+    CentroPropietario varchar(50),
+    TIPO_DOC_ADUANA varchar(20),
+    PRIMARY KEY (COD_DEPO)
+);
+
+CREATE TABLE TB_DEPO_CAB_PROP (
+    COD_DEPO varchar(20),
+    COD_TERCERO varchar(20)
+);
+
+CREATE TABLE TB_DEPO_CONC (
+    COD_DEPO varchar(20),
+    CODIGO varchar(20),
+    FACTURADO_HASTA datetime,
+    CONCEPTO varchar(100),
+    PERIOCIDAD varchar(50),
+    PRECIO_KG decimal(18,4),
+    PRECIO_PALET decimal(18,4),
+    PORC_VALOR decimal(18,4),
+    DIVISA varchar(5),
+    CodIva varchar(20),
+    Usuario varchar(20),
+    FECHA_CREA datetime,
+    Observacion text,
+    FECHA_ANTERIOR datetime
+);
+
+CREATE TABLE TB_DEPO_CONC_EVDEBEX (
+    CODIGO varchar(20),
+    CONCEPTO varchar(100),
+    PERIOCIDAD varchar(50),
+    PRECIO_KG decimal(18,4),
+    PRECIO_PALET decimal(18,4),
+    PORC_VALOR decimal(18,4),
+    DIVISA varchar(5),
+    Observacion text,
+    CodIva varchar(20),
+    CH_POR_DEFECTO bit
+);
+
+CREATE TABLE TB_DEPO_ELEM (
+    ID varchar(20) NOT NULL,
+    COD_DEPO_E varchar(20),
+    COD_DEPO_S varchar(20),
+    MARCADO bit,
+    FECHA_SALIDA datetime,
+    LINEA_E int,
+    LINEA_S int,
+    TARA decimal(18,4),
+    N_BULTOS int,
+    TARA_S decimal(18,4),
+    BRUTO_S decimal(18,4),
+    UBICACION varchar(50),
+    CODIGO_ADUANA varchar(20),
+    FECHA_ENTRADA datetime,
+    COD_ARTICULO varchar(20),
+    BRUTO decimal(18,4),
+    POSICION varchar(50),
+    Lote varchar(30),
+    LOTE2 varchar(30),
+    COD_ALMACEN varchar(20),
+    ENVASE varchar(50),
+    Observacion text,
+    Usuario varchar(20),
+    FECHA_CREA datetime,
+    KG_POR_BULTO decimal(18,4),
+    FAMILIA varchar(50),
+    TARA_PALET decimal(18,4),
+    NUM_PALET int,
+    DUA varchar(50),
+    PASILLO varchar(50),
+    ESTANTERIA varchar(50),
+    PRIMARY KEY (ID)
+);
+
+CREATE TABLE TB_DEPO_ELEM_PROC (
+    ID varchar(20),
+    Proceso varchar(50),
+    Fecha datetime,
+    BRUTO_S decimal(18,4),
+    TARA_S decimal(18,4),
+    MERMA decimal(18,4),
+    PorcMerma decimal(18,4),
+    N_BULTOS int,
+    UBICACION varchar(50),
+    Observaciones text,
+    FechaHora datetime,
+    FechaRegistro datetime,
+    Usuario varchar(20)
+);
+
+CREATE TABLE TB_DEPO_LIN (
+    COD_DEPO varchar(20),
+    NUM_LINEA int,
+    UDS decimal(18,4),
+    KGS decimal(18,4),
+    BRUTO_LIN decimal(18,4),
+    TARA_LIN decimal(18,4),
+    COD_ARTICULO varchar(20),
+    CONCEPTO varchar(100),
+    DESCRIPCION varchar(100),
+    ENVASE varchar(50),
+    NUM_BULTOS int,
+    Precio decimal(18,4),
+    TIPO_PRECIO varchar(20),
+    DIVISA varchar(5),
+    VALOR_DIV decimal(18,4),
+    VALOR_PTS decimal(18,4),
+    VALOR_EUR decimal(18,4),
+    UBICACION varchar(50),
+    Estado varchar(20),
+    Observacion text,
+    Usuario varchar(20),
+    FECHA_CREA datetime,
+    CODIGO_ADUANA varchar(20),
+    DUA varchar(50)
+);
+
+CREATE TABLE TB_DEPO_PROCESOS (
+    Proceso varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    ProcesoPrevio varchar(50),
+    Ubicacion varchar(50),
+    PosiblesMermas varchar(50),
+    PRIMARY KEY (Proceso)
+);
+
+CREATE TABLE TB_DEPO_TARIFA (
+    CODIGO varchar(20),
+    TIPO_TERCERO varchar(20),
+    COD_TERCERO varchar(20),
+    COD_CENTRO varchar(20),
+    CONCEPTO varchar(100),
+    PERIOCIDAD varchar(50),
+    CodIva varchar(20),
+    Usuario varchar(20),
+    PRECIO_KG decimal(18,4),
+    PRECIO_PALET decimal(18,4),
+    PORC_VALOR decimal(18,4),
+    DIVISA varchar(5),
+    FECHA_CREA datetime
+);
+
+CREATE TABLE TB_DEPO_TIPO (
+    CODIGO_DEPOSITO varchar(20),
+    TIPO_DEPO varchar(20)
+);
+
+CREATE TABLE TB_DEPO_TIPOS_MOV (
+    TIPO varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_DESCRIP_ARTICULOS (
+    COD_TERCERO varchar(20),
+    COD_ARTICULO varchar(20),
+    COD_ART_TERCERO varchar(20),
+    EAN varchar(20),
+    ORDEN_AGRUPACION int,
+    COD_CENTRO varchar(20),
+    NOMBRE varchar(100),
+    PESO_MEDIO decimal(18,4)
+);
+
+CREATE TABLE TB_DESCRIP_ARTICULOS2 (
+    COD_TERCERO varchar(20),
+    COD_CENTRO varchar(20),
+    COD_ARTICULO varchar(20),
+    COD_ART_TERCERO varchar(20),
+    EAN varchar(20),
+    CAJAS_PALET int,
+    UDS_CAJA int,
+    TipoPalet varchar(20),
+    TARA_BQTA decimal(18,4),
+    TipoCaja varchar(20)
+);
+
+CREATE TABLE TB_DESPIECES (
+    Cod_Despiece varchar(20) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    etiqueta varchar(50),
+    ETIQUETA_EXT varchar(50),
+    UBICACION varchar(50),
+    ETIQUETA_CAJA varchar(50),
+    ETIQUETA_TOTAL varchar(20),
+    CH_TOTAL_POR_ARTICULO bit,
+    PRIMARY KEY (Cod_Despiece)
+);
+
+CREATE TABLE TB_DESPIECE_ELEM (
+    COD_ARTICULO varchar(20),
+    COD_ELEMENTO varchar(20),
+    COD_DESPIECE varchar(20),
+    UDS_SALIDA_T decimal(18,4),
+    Nombre varchar(100),
+    ORDEN int,
+    PORC_TEORICO decimal(18,4),
+    CH_CORTE_PRINCIPAL bit,
+    SUBDESPIECE varchar(50)
+);
+
+CREATE TABLE TB_DIFERENCIAS_PRECIOS_PRIMERA (
+    COD_ARTICULO varchar(20),
+    DIFERENCIA_PRECIO decimal(18,4)
+);
+
+CREATE TABLE TB_Domiciliaciones (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE TB_DOMIC_PAGO (
+    ID int,
+    COD_TERCERO varchar(20),
+    COD_CENTRO varchar(20)
+);
+
+CREATE TABLE TB_ELEM_PEDIDO (
+    COD_PEDIDO varchar(20),
+    SIGES_NMLINEA int,
+    COD_ARTICULO varchar(20),
+    UD_REAL decimal(18,4),
+    KG_REAL decimal(18,4),
+    CONCEPTO varchar(100),
+    ID_PT int,
+    UDS decimal(18,4),
+    Peso decimal(18,4),
+    TIPO_PRECIO varchar(20),
+    Precio decimal(18,4),
+    DESCRIPCION varchar(100),
+    TIPO_ALMACEN varchar(20),
+    Estado varchar(20),
+    Orden int,
+    ETI_PREP varchar(50),
+    Lote varchar(30),
+    UD_SERV decimal(18,4),
+    KG_SERV decimal(18,4),
+    PRECIO_IVA_INCLUIDO decimal(18,4),
+    TOTAL_PIEZAS int,
+    Importe decimal(18,4),
+    CUOTA_IVA decimal(18,4),
+    CUOTA_RECARGO decimal(18,4),
+    PRECIO_EUR decimal(18,4),
+    TIPO_MP varchar(20),
+    UdSonCalculadas decimal(18,4),
+    kgSonCalculados decimal(18,4),
+    DESC1 decimal(18,4),
+    CodIva varchar(20),
+    PORC_IVA decimal(18,4),
+    PORC_RECARGO decimal(18,4),
+    PRECIO_REF decimal(18,4),
+    PRECIO_PTS decimal(18,4),
+    FECHA_ORDEN datetime,
+    FECHA_ENTREGA datetime,
+    COD_TERCERO varchar(20),
+    COD_CENTRO varchar(20),
+    NOMBRE_TERCERO varchar(100),
+    NOMBRE_CENTRO varchar(100),
+    CODIGO_DIA varchar(20),
+    N_ETI_PREP int,
+    BASE_EUR decimal(18,4),
+    MARCA_LIN varchar(50),
+    UD_EDI decimal(18,4),
+    KG_EDI decimal(18,4),
+    UD_INI decimal(18,4),
+    KG_INI decimal(18,4),
+    IMP_DESC decimal(18,4),
+    IMP_NETO decimal(18,4),
+    PRECIO_NETO decimal(18,4),
+    IVASD decimal(18,4),
+    RECSD decimal(18,4),
+    UD_REC_CLI decimal(18,4),
+    DESC2 decimal(18,4),
+    DESC3 decimal(18,4),
+    DESC4 decimal(18,4),
+    DESC5 decimal(18,4)
+);
+
+CREATE TABLE TB_ENVASES (
+    Cod_Envase varchar(12) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    CH_DESECHABLE bit,
+    PRIMARY KEY (Cod_Envase)
+);
+
+CREATE TABLE TB_EQUIVALENCIAS_CAB (
+    EQUIVALENCIA varchar(50)
+);
+
+CREATE TABLE TB_EQUIVALENCIAS_LIN (
+    EQUIVALENCIA varchar(50),
+    CODIGO_INI varchar(20),
+    CODIGO_FIN varchar(20)
+);
+
+CREATE TABLE TB_EQUIV_ART_PESO (
+    ART_FIN varchar(50),
+    Mensaje varchar(100)
+);
+
+CREATE TABLE TB_ESTR_CODIGO (
+    Estructura varchar(50),
+    COD_PROVEEDOR varchar(20),
+    N_CODIGOS int,
+    DESCRIPCION varchar(100),
+    CH_RECEPCION bit,
+    CH_EXPEDICION bit
+);
+
+CREATE TABLE TB_ESTR_CODIGO_CAMPO (
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_ESTR_CODIGO_LIN (
+    LINEA int,
+    Estructura varchar(50)
+);
+
+CREATE TABLE TB_ETIQUETAS (
+    COD_ETIQUETA varchar(20) NOT NULL,
+    DESCRIPCION varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    archivo varchar(100),
+    Contenido varchar(50),
+    UltimoUso datetime,
+    PRIMARY KEY (COD_ETIQUETA)
+);
+
+CREATE TABLE TB_ETIQUETAS_PRED (
+    etiqueta varchar(50)
+);
+
+CREATE TABLE TB_ETIQ_PUESTOS (
+    Puesto varchar(3) NOT NULL,
+    Numero int NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    TIPO varchar(20),
+    Serie_Puerto varchar(50),
+    SERIE_CONF varchar(50),
+    SERIE_PAUSA varchar(50),
+    MilisegundosFinal varchar(50),
+    CONEXION_SPA varchar(50),
+    ARCHIVO_DESTINO varchar(100),
+    ARCHIVO_PROGRAMA varchar(100),
+    PRIMARY KEY (Puesto, Numero)
+);
+
+CREATE TABLE TB_ETIQ_TIPOS (
+    Codigo varchar(15) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (Codigo)
+);
+
+CREATE TABLE TB_EXPEDIENTES (
+    NUMERO int,
+    Expediente varchar(50),
+    Nombre varchar(100)
+);
+
+CREATE TABLE TB_EXPVAQUERO (
+    Detalle varchar(50),
+    COD_PEDIDO varchar(20),
+    LINEA int,
+    COD_TERCERO varchar(20),
+    COD_ARTICULO varchar(20),
+    CONCEPTO varchar(100),
+    ID_MATANZA int,
+    NETO_MATANZA decimal(18,4),
+    N_ANIMAL int,
+    FECHA_MAT datetime,
+    NETO_VENTA decimal(18,4),
+    FECHA_EXP datetime,
+    REPARTIDOR varchar(50),
+    Ruta varchar(100),
+    AGENTE varchar(50),
+    FECHA_ENTREGA datetime
+);
+
+CREATE TABLE TB_FAMILIAS (
+    Codigo varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    TipoFamilia varchar(20),
+    CUENTA_COMPRAS varchar(50),
+    TASA_INTERPORC decimal(18,4),
+    ALBC_FICHA_CALIDAD varchar(50),
+    ARTICULO_CM varchar(50),
+    PRIMARY KEY (Codigo)
+);
+
+CREATE TABLE TB_FAMILIAS2 (
+    COD_SUBF varchar(20),
+    Nombre varchar(100),
+    FAMILIA varchar(50)
+);
+
+CREATE TABLE TB_FAMILIAS_TIPOS (
+    TipoFamilia varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (TipoFamilia)
+);
+
+CREATE TABLE TB_FPAGO (
+    FORMA_PAGO varchar(50),
+    DESCRIPCION varchar(100),
+    CODIGO_EDI varchar(20)
+);
+
+CREATE TABLE TB_FPAGO_LIN (
+    FORMA_PAGO varchar(50),
+    MEDIO_PAGO varchar(50),
+    DIAS_VTO int
+);
+
+CREATE TABLE TB_GASTOS_COMPRAS (
+    COD_PEDIDO varchar(20)
+);
+
+CREATE TABLE TB_IMPORTACION_EXCEL (
+    Tabla varchar(50),
+    campos text,
+    CODIGO varchar(20)
+);
+
+CREATE TABLE TB_INCIDEN (
+    ID int,
+    Tipo varchar(20),
+    LINEA int,
+    CODIGO varchar(20),
+    Incidencia varchar(50),
+    Valor text,
+    Fecha datetime,
+    Observacion text
+);
+
+CREATE TABLE TB_INCIDENCIAS (
+    COD_PEDIDO varchar(20),
+    LINEA int,
+    COD_INCIDENCIA varchar(20),
+    Incidencia varchar(50),
+    NUM_INCIDENCIA int
+);
+
+CREATE TABLE TB_INCIDENCIAS_EVDEBEX (
+    Cod_Incidencia varchar(4) NOT NULL,
+    Incidencia varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    CH_PESADA_RECEPCION bit,
+    KG_DTO decimal(18,4),
+    PRECIO_DTO decimal(18,4),
+    CH_OBLIGATORIO bit,
+    PRIMARY KEY (Cod_Incidencia)
+);
+
+CREATE TABLE TB_KJ_DESTINOS (
+    LocationId int
+);
+
+CREATE TABLE TB_KJ_DESTINOS_GRUPOS (
+    Grupo varchar(50),
+    DESCRIPCION varchar(100),
+    Resources varchar(50)
+);
+
+CREATE TABLE TB_LINFACT (
+    COD_FACTURA varchar(20),
+    ALBARAN varchar(50),
+    NUM_LINEA int
+);
+
+CREATE TABLE TB_LINFACTC (
+    NUM_LINEA int,
+    COD_FACTURA varchar(20)
+);
+
+CREATE TABLE TB_LINLIQ (
+    COD_LIQ varchar(20),
+    NMLINEA int,
+    Precio decimal(18,4),
+    COD_ARTICULO varchar(20),
+    UDS decimal(18,4),
+    KILOS decimal(18,4),
+    CONCEPTO varchar(100),
+    Importe decimal(18,4),
+    PRECIO_PTS decimal(18,4),
+    PRECIO_EUR decimal(18,4),
+    IMPORTE_PTS decimal(18,4),
+    IMPORTE_EUR decimal(18,4),
+    TIPO_PRECIO varchar(20)
+);
+
+CREATE TABLE TB_LISTADOS_PRED (
+    CODIGO varchar(20),
+    Tipo varchar(20),
+    TITULO varchar(100)
+);
+
+CREATE TABLE TB_LISTA_IMPRESION (
+    ID int,
+    Puesto varchar(3),
+    COD_IMPRESION varchar(20),
+    VAR1 varchar(50),
+    VAR3 varchar(50)
+);
+
+CREATE TABLE TB_MAQUILA (
+    ID varchar(20),
+    COD_ARTICULO varchar(20),
+    BRUTO decimal(18,4)
+);
+
+CREATE TABLE TB_MAQ_INCIDENCIAS (
+    COD_TERCERO varchar(20),
+    partida varchar(50),
+    CH_DESCONTAR bit,
+    NUM_INCIDENCIA int,
+    COD_CENTRO varchar(20),
+    INCIDENCIA varchar(50),
+    DESCRIPCION varchar(100),
+    TIPO_TERCERO varchar(20),
+    GRANJA varchar(50),
+    UDS decimal(18,4),
+    KGS decimal(18,4),
+    PRECIO decimal(18,4),
+    IMPORTE decimal(18,4),
+    NUM_CANAL int
+);
+
+CREATE TABLE TB_MAQ_PARTIDAS (
+    COD_TERCERO varchar(20),
+    partida varchar(50),
+    COD_LIQ varchar(20),
+    COD_CENTRO varchar(20),
+    COD_FRA varchar(20),
+    N_COCHINOS int,
+    TIPO_TERCERO varchar(20),
+    granja varchar(50),
+    NRS_GRANJA varchar(50),
+    NOMBRE varchar(100),
+    PROPIETARIO varchar(50),
+    POBLACION varchar(100),
+    PROVINCIA varchar(50),
+    CDPOSTAL varchar(10),
+    FECHA datetime,
+    USUARIO varchar(20),
+    FECHA_CREA datetime,
+    N_GUIA int,
+    RESPONSABLE_EXPLO varchar(50),
+    DNI_EXPLO varchar(50)
+);
+
+CREATE TABLE TB_MARCAS (
+    Marca varchar(10) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Marca)
+);
+
+CREATE TABLE TB_MATANZA_CAMBIO_EVDEBEX (
+    TIPO_CAMBIO_ART varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_MATANZA_CAMBIO_LIN (
+    Desde datetime,
+    Hasta datetime,
+    ART_ORIGEN varchar(50),
+    ART_MACHO varchar(50),
+    ART_HEMBRA varchar(50),
+    TIPO_CAMBIO_ART varchar(20)
+);
+
+CREATE TABLE TB_MATANZA_DTOS (
+    COD_ARTICULO varchar(20),
+    COD_DTO varchar(20),
+    F_DESCUENTO datetime,
+    F_DESCUENTO_UD datetime
+);
+
+CREATE TABLE TB_MATANZA_DTOS_EVDEBEX (
+    COD_DTO varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_MATANZA_GENERICOS (
+    Fecha datetime,
+    NUMERO int,
+    COD_ARTICULO varchar(20),
+    PESO_UD decimal(18,4)
+);
+
+CREATE TABLE TB_MATANZA_PLANIF (
+    LINEA int,
+    EsCompra bit,
+    Proveedor varchar(50),
+    partida varchar(50),
+    N_UDS_EVDEBEX int,
+    EXPLOTACION varchar(50),
+    Multiguia varchar(50),
+    Guia varchar(50),
+    FECHA datetime,
+    FECHA_FIN datetime,
+    TipoMat varchar(20),
+    N_UDS int,
+    CH_TRANSPORTE bit,
+    COD_TRANSPORT varchar(20),
+    TTE_BASE_EUR decimal(18,4),
+    TIPO_COMPRA varchar(20),
+    PRECIO_VIVO decimal(18,4),
+    PRECIO_CANAL decimal(18,4),
+    P_DTO decimal(18,4),
+    EsMaquila bit,
+    CodPedidoCompra varchar(20),
+    CodPedidoMaquila varchar(20)
+);
+
+CREATE TABLE TB_MATANZA_PLANIFL (
+    Detalle varchar(50),
+    Proveedor varchar(50),
+    Fecha datetime,
+    LINEA int,
+    tercero varchar(50),
+    Centro varchar(50),
+    Guia varchar(50),
+    Remo varchar(50),
+    UDS_PREV decimal(18,4),
+    UDS_REAL decimal(18,4)
+);
+
+CREATE TABLE TB_MATANZA_PRE (
+    COD_ARTICULO varchar(20),
+    COD_TIPO varchar(20),
+    F_PRECIO datetime,
+    F_PRECIO_UD datetime
+);
+
+CREATE TABLE TB_MATANZA_PRE_EVDEBEX (
+    COD_TIPO varchar(20),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_MEDIOS_PAGO (
+    COD_M_PAGO varchar(20),
+    Nombre varchar(100),
+    CH_TARJETA bit,
+    CH_EFECTIVO bit
+);
+
+CREATE TABLE TB_MotivosDevolucion (
+    IdMotivo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Motivo varchar(15) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE TB_MOVIMIENTOS_CAJA (
+    Saldo decimal(18,4),
+    Fecha datetime,
+    Importe decimal(18,4),
+    CONCEPTO varchar(100),
+    Referencia varchar(50),
+    ID_COBRO int,
+    Usuario varchar(20),
+    COD_CAJA varchar(20)
+);
+
+CREATE TABLE TB_OBSERVACIONES (
+    DOCUMENTO varchar(50),
+    DESCRIPCION varchar(100),
+    OBSERVACION text
+);
+
+CREATE TABLE TB_PAGOS (
+    ID_PAGO int
+);
+
+CREATE TABLE TB_PALET_EAN (
+    COD_PEDIDO varchar(20),
+    SSCC varchar(20),
+    FechaCrea datetime,
+    UsuarioCrea varchar(50)
+);
+
+CREATE TABLE TB_PALET_EAN_LIN (
+    COD_PEDIDO varchar(20)
+);
+
+CREATE TABLE TB_PARTES (
+    PARTE varchar(8) NOT NULL,
+    NOMBRE varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    CLONABLE bit,
+    Fecha datetime,
+    FECHA_SACRIFICIO datetime,
+    FECHA_DESPIECE datetime,
+    FECHA_FILETEADO datetime,
+    FECHA_CADUCIDAD datetime,
+    Tipo varchar(20),
+    LOTE2 varchar(30),
+    NRS_MATADERO varchar(50),
+    PAIS_ORIGEN varchar(50),
+    PAIS_CRIANZA varchar(50),
+    PAIS_MATANZA varchar(50),
+    PAIS_DESPIECE varchar(50),
+    Lote varchar(30),
+    partida varchar(50),
+    NUMERO_ACTA int,
+    Serie varchar(10),
+    FAMILIA varchar(50),
+    NRS_SALA varchar(50),
+    PRIMARY KEY (PARTE)
+);
+
+CREATE TABLE TB_PARTES_MP (
+    PARTE varchar(50) NOT NULL,
+    LINEA int NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    UDS decimal(18,4),
+    CODIGO varchar(20),
+    ARTICULO varchar(50),
+    PESO_NETO decimal(18,4),
+    PRIMARY KEY (PARTE, LINEA)
+);
+
+CREATE TABLE TB_PARTES_PT (
+    PARTE varchar(50) NOT NULL,
+    LINEA int NOT NULL,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    COD_CAJAS varchar(20),
+    COD_PIEZAS varchar(20),
+    TARA_CAJA decimal(18,4),
+    ETI_CAJA varchar(50),
+    Destino varchar(50),
+    ARTICULO varchar(50),
+    ETI_PIEZA varchar(50),
+    Estado varchar(20),
+    FECHA_SACRIFICIO datetime,
+    FECHA_DESPIECE datetime,
+    LOTE2 varchar(30),
+    N_CAJAS int,
+    PIEZAS_CAJA int,
+    TIPO_CAJA varchar(20),
+    ENVASE varchar(50),
+    Maquina varchar(50),
+    CH_SOLO_PIEZAS bit,
+    PRECIO_PVP decimal(18,4),
+    FECHA_FILETEADO datetime,
+    FECHA_CADUCIDAD datetime,
+    NRS_MATADERO varchar(50),
+    NRS_SALA varchar(50),
+    PAIS_ORIGEN varchar(50),
+    PAIS_CRIANZA varchar(50),
+    PAIS_MATANZA varchar(50),
+    PAIS_DESPIECE varchar(50),
+    COD_ARTICULO varchar(20),
+    Nombre varchar(100),
+    PUESTO varchar(3),
+    PRIMARY KEY (PARTE, LINEA)
+);
+
+CREATE TABLE TB_PEDIDOS (
+    COD_PEDIDO varchar(20),
+    COD_CENTRO varchar(20),
+    SIGES_CDNUMERO varchar(50),
+    SIGES_CDSERIE varchar(50),
+    COD_TERCERO varchar(20),
+    TIPO_TERCERO varchar(20),
+    SIGES_CDDELEGA varchar(50),
+    REF_PED_CLIENTE varchar(50),
+    COD_FACTURA varchar(20),
+    ANULADO_POR varchar(50),
+    SIGES_CDEJERCI varchar(50),
+    FECHA_ENTREGA datetime,
+    FECHA_CIERRE datetime,
+    REPARTIDOR varchar(50),
+    AGENTE varchar(50),
+    FECHA_ANULACION datetime,
+    EDI_ORDER varchar(50),
+    Observaciones text,
+    DIVISA varchar(5),
+    CH_IVA_INCLUIDO bit,
+    IdCasacion int,
+    ORDEN_RUTA int,
+    CH_CONFORMADO bit,
+    FE_CONFORMACION datetime,
+    RegIva varchar(50),
+    CENTRO_COSTE varchar(20),
+    COD_ARTICULO varchar(20),
+    Expediente varchar(50),
+    COD_RUTA varchar(20),
+    TIPO_PEDIDO varchar(20),
+    TIPO_CHECK varchar(20),
+    FECHA_PEDIDO datetime,
+    CAMBIO_PTS decimal(18,4),
+    CAMBIO_EUR decimal(18,4),
+    TIP_DESC varchar(50),
+    DESCUENTO decimal(18,4),
+    Agrupado varchar(50),
+    IMPORTE_BASE decimal(18,4),
+    CUOTA_IVA decimal(18,4),
+    NOMBRE_TERCERO varchar(100),
+    BASE_EUR decimal(18,4),
+    IVA_EUR decimal(18,4),
+    RE_EUR decimal(18,4),
+    IdDocControlTte int,
+    N_ETI_PREP int,
+    VEHICULO varchar(50),
+    FORMA_PAGO varchar(50),
+    FECHA_EXP datetime,
+    USU_EXP varchar(50),
+    TOTAL_UDS decimal(18,4),
+    UD_REAL decimal(18,4),
+    KG_REAL decimal(18,4),
+    EDI_DESADV varchar(50),
+    FRA_EVDEBEX varchar(50),
+    COD_PEDIDO_ORI varchar(20),
+    TOTAL_KGS decimal(18,4),
+    FECHA_EXPEDICION datetime,
+    CODIGO_DIA varchar(20),
+    TIPO_ACCION varchar(20),
+    HORA_REPARTO varchar(50),
+    N_CAJAS int,
+    Tipo varchar(20),
+    Empresa varchar(20),
+    Usuario varchar(20),
+    FECHA_CREA datetime,
+    REF_ARREGLO varchar(50),
+    PDTO_COMERCIAL decimal(18,4),
+    PDTO_PROMOCION decimal(18,4),
+    PDTO_ESPECIAL decimal(18,4),
+    PDTO_PP decimal(18,4),
+    COND_CODIGO varchar(50),
+    COND_DESCR varchar(50),
+    documentos varchar(50),
+    CH_RESTITUCION bit,
+    RESTITUCION decimal(18,4),
+    TERCERO_INTERNO varchar(50),
+    DESTINO_NOMBRE varchar(100),
+    DESTINO_DIRECCION varchar(100),
+    DESTINO_POBLACION varchar(100),
+    DESTINO_PROVINCIA varchar(100),
+    TOTAL_BULTOS int,
+    TEMP_EXP decimal(18,4),
+    TEMP_CAMION decimal(18,4),
+    HIGIENE_CAMION varchar(50),
+    IMPRESO_POR varchar(50),
+    OBS_EXPEDICION text,
+    COD_MODIFICACION varchar(20),
+    IMP_P_VERDE decimal(18,4),
+    Nombre_Centro varchar(100),
+    NumAlbaran int
+);
+
+CREATE TABLE TB_PED_ENVASES (
+    COD_PEDIDO varchar(20),
+    LINEA int,
+    DESCRIPCION varchar(100),
+    COD_ENVASE varchar(20),
+    UDS_ENTREGADAS decimal(18,4),
+    UDS_DEVUELTAS decimal(18,4),
+    Saldo decimal(18,4),
+    CONTR_P_VERDE varchar(50),
+    IMP_P_VERDE decimal(18,4),
+    DIVISA varchar(5),
+    SALDO_PROV decimal(18,4),
+    FECHA_DEV datetime
+);
+
+CREATE TABLE TB_PES_COD_PROVE (
+    ID varchar(20),
+    ESTRUCTURA varchar(50),
+    BARRAS_PROV1 varchar(50),
+    BARRAS_PROV2 varchar(50),
+    BARRAS_PROV3 varchar(50)
+);
+
+CREATE TABLE TB_POSICIONES (
+    UBICACION varchar(50),
+    POSICION varchar(50),
+    X1 decimal(18,4),
+    Y1 decimal(18,4),
+    X2 decimal(18,4),
+    Y2 decimal(18,4)
+);
+
+CREATE TABLE TB_PRECIOS_CLIENTE (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
+CREATE TABLE TB_PRECIOS_PRIMERA (
+    COD_LIQ varchar(20),
+    Precio_primera decimal(18,4),
+    DIVISA varchar(5),
+    Importe_base decimal(18,4),
+    KG_Canales decimal(18,4),
+    COD_ARTIC_REFERENCIA varchar(20),
+    Precio_testigo decimal(18,4)
+);
+
+CREATE TABLE TB_PRECIOS_TESTIGO (
+    Fecha datetime,
+    ARTICULO_REF varchar(50),
+    PRECIO_TESTIGO decimal(18,4),
+    DIVISA varchar(5)
+);
+
+CREATE TABLE TB_PROCESOS (
+    Proceso varchar(50),
+    UBICACION varchar(50)
+);
+
+CREATE TABLE TB_PROCESO_SEG (
+    ID varchar(20),
+    Orden int,
+    PROCESO varchar(50),
+    UBICACION varchar(50),
+    USUARIO varchar(20),
+    EQUIPO varchar(50),
+    OBSERVACION text,
+    FECHA datetime,
+    TARA decimal(18,4),
+    BRUTO decimal(18,4)
+);
+
+CREATE TABLE TB_PRODUCTO_T (
+    ID varchar(20) NOT NULL,
+    COD_ARTICULO varchar(20),
+    PRECIO_ALMACEN decimal(18,4),
+    PrecioVenta decimal(18,4),
+    FECHA_VENTA datetime,
+    COD_PALET varchar(20),
+    COD_PEDIDO varchar(20),
+    Fecha datetime,
+    TARA decimal(18,4),
+    Cont_ET int,
+    PESO_BRUTO decimal(18,4),
+    Lote varchar(30),
+    COD_UBICACION varchar(20),
+    COD_VENTA varchar(20),
+    FECHA_MATANZA datetime,
+    N_ANIMAL int,
+    Crotal varchar(20),
+    PAIS_ORIGEN varchar(50),
+    PAIS_CRIANZA varchar(50),
+    NRS_MATADERO varchar(50),
+    ETI_EAN13 varchar(50),
+    FECHA_SH datetime,
+    semana int,
+    DIA_SEMANA int,
+    DIA_SEMANA_N int,
+    N_ELEM int,
+    COD_TRAZAB varchar(20),
+    Marca varchar(50),
+    TIPO_TERCERO varchar(20),
+    tercero varchar(50),
+    Centro varchar(50),
+    LOTE2 varchar(30),
+    SERIE_PR varchar(50),
+    Operario varchar(50),
+    TIPO_ARTICULO varchar(20),
+    COD_CORTO varchar(20),
+    FAMILIA varchar(50),
+    PARTE varchar(50),
+    ID_ORIGEN varchar(20),
+    Usuario varchar(20),
+    FECHA_CREA datetime,
+    TARA_UD decimal(18,4),
+    TARA_PALET decimal(18,4),
+    PAIS_DESPIECE varchar(50),
+    NRS_SALA varchar(50),
+    PAIS_MATANZA varchar(50),
+    COD_TICKET varchar(20),
+    Clasificacion varchar(50),
+    Provisional bit,
+    LIN_PEDIDO int,
+    PRIMARY KEY (ID)
+);
+
+CREATE TABLE TB_PROGRAMAS (
+    ORDEN int,
+    CODIGO varchar(20)
+);
+
+CREATE TABLE TB_P_VERDE (
+    Cod_Verde varchar(4) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Cod_Verde)
+);
+
+CREATE TABLE TB_P_VERDE_LIN (
+    COD_VERDE varchar(20),
+    COD_ARTICULO varchar(20),
+    COD_ENVASE varchar(20),
+    PESO_MEDIO decimal(18,4),
+    N_UNIDADES int
+);
+
+CREATE TABLE TB_RESFACT (
+    COD_FACTURA varchar(20)
+);
+
+CREATE TABLE TB_RUTAS (
+    Cod_Ruta varchar(10) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    COD_PERSONAL varchar(20),
+    PRIMARY KEY (Cod_Ruta)
+);
+
+CREATE TABLE TB_SERIES_PR (
+    Serie varchar(3) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Serie)
+);
+
+CREATE TABLE TB_TABLAS (
+    Tabla varchar(50),
+    Tipo varchar(20),
+    EJERCICIO varchar(4),
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_TARIFAS (
+    Empresa varchar(20) NOT NULL,
+    Tarifa varchar(50) NOT NULL,
+    Descripcion varchar(100),
+    Usuario varchar(20),
+    Fecha_Crea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    DIVISA varchar(5),
+    CH_ACTIVA bit,
+    CH_BUSCAR_PRECIO bit,
+    TARIFA_BASE varchar(50),
+    PORC_DTO_BASE decimal(18,4),
+    PRIMARY KEY (Empresa, Tarifa)
+);
+
+CREATE TABLE TB_TARIFA_LIN (
+    FECHA_BAJA datetime,
+    PESO_MAYOR_A decimal(18,4),
+    Empresa varchar(20),
+    ARTICULO varchar(50),
+    Orden int,
+    UDS_MAYOR_A decimal(18,4),
+    TARIFA varchar(50),
+    FECHA_ALTA datetime,
+    DIVISA varchar(5),
+    OPERACION varchar(50),
+    Estado varchar(20),
+    Precio decimal(18,4),
+    Marca varchar(50),
+    Usuario varchar(20),
+    FECHA_CREA datetime,
+    CH_OFERTA bit,
+    PRECIO_ANT decimal(18,4),
+    incremento decimal(18,4),
+    ORDEN_IMPR int,
+    P_MARCA decimal(18,4),
+    contrato varchar(50),
+    OBS_LINEA text
+);
+
+CREATE TABLE TB_TERCEROS (
+    COD_TERCERO varchar(12) NOT NULL,
+    NOMBRE varchar(100),
+    Usuario_Alta varchar(20),
+    Fecha_Alta datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    COD_TIPO_DEFECTO varchar(20),
+    SITUACION varchar(50),
+    CDPOSTAL varchar(10),
+    IMP_ASEGURADO decimal(18,4),
+    TOTAL_RIESGO decimal(18,4),
+    POBLACION varchar(100),
+    ORDEN_RUTA int,
+    N_REG_SANITARIO varchar(30),
+    PROVINCIA varchar(50),
+    Ruta varchar(100),
+    COD_TIPO_P varchar(20),
+    SIGLA varchar(50),
+    DIRECCION varchar(100),
+    COD_PAIS varchar(20),
+    RAZON_SOCIAL varchar(100),
+    NUMERO int,
+    FECHA_BLOQUEO datetime,
+    CC_IMP_CONCEDIDO varchar(50),
+    RIESGOCON decimal(18,4),
+    REMOTO_TERCERO varchar(50),
+    CONTACTO varchar(50),
+    CALIF_ZONA varchar(50),
+    CALIF_TERCERO varchar(50),
+    EAN varchar(20),
+    NIF varchar(20),
+    DIAS_VTO int,
+    OTRO_NOMBRE varchar(50),
+    DIVISA varchar(5),
+    TARIFA varchar(50),
+    FORM_FRAV varchar(50),
+    SOLO_SUS_ARTICULOS bit,
+    PORC_DESCUENTO decimal(18,4),
+    PORC_DTO_PP decimal(18,4),
+    P_DTO_PROMO decimal(18,4),
+    P_DTO_ESPECIAL decimal(18,4),
+    Pais varchar(4),
+    TELEFONO1 varchar(20),
+    ESCALERA varchar(50),
+    PISO varchar(50),
+    LETRA varchar(50),
+    MOTIVO_BLOQUEO varchar(50),
+    Cod_Cadena varchar(20),
+    INTRA_CODENTA varchar(50),
+    CH_MATADERO bit,
+    TARIFA_PRO varchar(50),
+    CH_CONTROL_ENVASES bit,
+    COD_VERDE varchar(20),
+    FORMA_PAGO_PRO varchar(50),
+    FORMA_PAGO varchar(50),
+    DIA_PAGO_PRO int,
+    DIA_PAGO int,
+    ALAR_ALBV_EXPE varchar(50),
+    MV_IdTarifa varchar(50),
+    MV_Plus varchar(50),
+    PRIMARY KEY (COD_TERCERO)
+);
+
+CREATE TABLE TB_TERCEROS_CEA (
+    COD_TERCERO varchar(20),
+    NIF varchar(20),
+    CEA varchar(50)
+);
+
+CREATE TABLE TB_TERC_CONTACTOS (
+    TERCERO varchar(50) NOT NULL,
+    CENTRO varchar(50) NOT NULL,
+    TIPO_TER varchar(20) NOT NULL,
+    CODIGO varchar(20) NOT NULL,
+    NOMBRE varchar(100),
+    PRIMARY KEY (TERCERO, CENTRO, TIPO_TER, CODIGO)
+);
+
+CREATE TABLE TB_TERC_DTO (
+    COD_TERCERO varchar(20),
+    PORC_DTO_LINEA decimal(18,4),
+    PORC_DTO2 decimal(18,4),
+    PORC_DTO3 decimal(18,4),
+    PORC_DTO4 decimal(18,4),
+    PORC_DTO5 decimal(18,4),
+    COD_CENTRO varchar(20),
+    TIPO_TERCERO varchar(20),
+    COD_ARTICULO varchar(20),
+    FAMILIA varchar(50)
+);
+
+CREATE TABLE TB_TERC_MATANZA (
+    COD_TERCERO varchar(20),
+    TIPO_CAMBIO_ART varchar(20)
+);
+
+CREATE TABLE TB_TERC_PROMOCION (
+    COD_TERCERO varchar(20),
+    DESCUENTO decimal(18,4),
+    TIPO_TERCERO varchar(20),
+    COD_CENTRO varchar(20),
+    FECHA_ALTA datetime,
+    FECHA_INICIO datetime,
+    FECHA_FINAL datetime,
+    DESCRIPCION varchar(100)
+);
+
+CREATE TABLE TB_TIPOS_CAJA (
+    Codigo varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    NumColPalet int,
+    AlturasPalet int,
+    CODIGOEDI varchar(20),
+    TARA decimal(18,4),
+    NumCajasTorre int,
+    PRIMARY KEY (Codigo)
+);
+
+CREATE TABLE TB_TIPOS_FACT (
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100),
+    TIPO_FRA varchar(20),
+    DIRECCION_FRA varchar(100)
+);
+
+CREATE TABLE TB_TIPOS_IVA (
+    COD_IVA varchar(8),
+    COD_NEXUS varchar(20)
+);
+
+CREATE TABLE TB_TIPOS_PALET (
+    Codigo varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    TARA decimal(18,4),
+    TaraEditable decimal(18,4),
+    PRIMARY KEY (Codigo)
+);
+
+CREATE TABLE TB_TIPOS_TERCERO (
+    COD_TIPO_TERCERO varchar(3) NOT NULL,
+    DS_TIPO varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    Tipo varchar(20),
+    SERIE_ALBARAN varchar(50),
+    SERIE_FRA varchar(50),
+    EXP_DIAS_CADUCIDAD varchar(50),
+    EXP_PORC_VIDA_CONG decimal(18,4),
+    TERCERO_INTERNO varchar(50),
+    CH_ALBV_REPART_PREG bit,
+    PLANTILLA_COD varchar(20),
+    TIPO_FRA varchar(20),
+    EMPRESA_NEXUS varchar(50),
+    CENTRO_COSTE varchar(20),
+    ControlLineasExp varchar(50),
+    PRIMARY KEY (COD_TIPO_TERCERO)
+);
+
+CREATE TABLE TB_TIPO_MP (
+    COD_ALMACEN varchar(20),
+    DESCRIPCION varchar(100),
+    TIPO_MP varchar(20),
+    PESO_MEDIO decimal(18,4)
+);
+
+CREATE TABLE TB_TPV_CONFIG (
+    CH_TICKET_MOSTRADOR bit,
+    CH_LLEVA_IMPORTE bit,
+    CodIva varchar(20),
+    CH_LIBRE_SERVICIO bit,
+    CH_ARTICULO bit,
+    ART_REFERENCIA varchar(50),
+    CH_CALCULAR_PESO bit,
+    PREFIJO_EAN varchar(50)
+);
+
+CREATE TABLE TB_TRASPASOS (
+    CODIGO varchar(20),
+    VARIABLE1 varchar(50),
+    VARIABLE2 varchar(50),
+    VARIABLE3 varchar(50),
+    VARIABLE4 varchar(50),
+    VARIABLE5 varchar(50),
+    BASE_ORIGEN decimal(18,4),
+    BASE_DESTINO decimal(18,4),
+    CH_ACTUALIZAR bit,
+    ACCION1_OK varchar(50),
+    ACCION2_OK varchar(50),
+    ACCION3_OK varchar(50),
+    ACCION1_FALLO varchar(50),
+    ACCION2_FALLO varchar(50)
+);
+
+CREATE TABLE TB_TRASPASO_LIN (
+    CODIGO varchar(20)
+);
+
+CREATE TABLE TB_UD_TERCERO (
+    UD_REC decimal(18,4),
+    COD_TERCERO varchar(20),
+    COD_CENTRO varchar(20),
+    TIPO_TERCERO varchar(20),
+    COD_ARTICULO varchar(20)
+);
+
+CREATE TABLE TB_Unidades (
+    Ud varchar(12) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    TECLA varchar(50),
+    PRIMARY KEY (Ud)
+);
+
+CREATE TABLE TB_UnidadesEquiv (
+    UdIni decimal(18,4) NOT NULL,
+    UdFin decimal(18,4) NOT NULL,
+    CodArticulo varchar(20) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    PRIMARY KEY (UdIni, UdFin, CodArticulo)
+);
+
+CREATE TABLE TB_VEHICULOS (
+    Matricula varchar(15) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Matricula)
+);
+
+CREATE TABLE TB_VIEWS (
+    NOMBRE_TABLA varchar(100),
+    NOMBRE_VIEW varchar(100)
+);
+
+CREATE TABLE UBICACION (
+    Cod_Ubicacion varchar(10) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    CH_Por_Posiciones bit,
+    CONF_RS232 varchar(50),
+    PRIMARY KEY (Cod_Ubicacion)
+);
+
+CREATE TABLE UT_Grupos (
+    Grupo varchar(50),
+    Nombre varchar(100),
+    Orden int,
+    TipoGrupo varchar(20),
+    FechaAnulacion datetime
+);
+
+CREATE TABLE UT_GruposLin (
+    CODIGO varchar(20),
+    TipoGrupo varchar(20),
+    Grupo varchar(50),
+    Orden int
+);
+
+CREATE TABLE UT_ProcesoArchivos (
+    Proceso varchar(20) NOT NULL,
+    Descripcion varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Accion varchar(50),
+    RutaOk varchar(100),
+    RutaKo varchar(100),
+    PRIMARY KEY (Proceso)
+);
+
+CREATE TABLE UT_ProcesoArchivosVar (
+    Proceso varchar(50) NOT NULL,
+    Variable varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Proceso, Variable)
+);
+
+CREATE TABLE UT_ReglasGrid (
+    Regla varchar(50),
+    columna varchar(50),
+    Expresion varchar(50),
+    ESTILO varchar(50),
+    FilaCompleta bit,
+    MostrarError bit
+);
+
+CREATE TABLE ZA_COLUMNAS (
+    Campo varchar(50),
+    Nombre varchar(100),
+    DESCRIPCION varchar(100),
+    Tabla varchar(50)
+);
+
+CREATE TABLE ZE_EXPORT_CAB (
+    CODIGO varchar(20),
+    Nombre varchar(100)
+);
+
+CREATE TABLE ZE_EXPORT_OBJ (
+    OBJETO int,
+    CODIGO varchar(20),
+    SECCION int,
+    Orden int,
+    TIPO varchar(20)
+);
+
+CREATE TABLE ZE_EXPORT_SECC (
+    SECCION int,
+    CODIGO varchar(20),
+    ORDEN int,
+    NOMBRE varchar(100),
+    TIPO varchar(20)
+);
+
+-- Views the partner lists read: a partner with each of its types (its default type and the
+-- types of its sites) and the kind of that type (TB_TIPOS_TERCERO.TIPO: C client, P supplier ...).
+CREATE VIEW V_TERC_TIPO AS
+SELECT T.COD_TERCERO, T.COD_TIPO_DEFECTO AS COD_TIPO_TERCERO, T.NOMBRE, TT.TIPO
+FROM TB_TERCEROS T LEFT JOIN TB_TIPOS_TERCERO TT ON TT.COD_TIPO_TERCERO = T.COD_TIPO_DEFECTO;
+
+CREATE VIEW V_CENTROS_TIPO AS
+SELECT C.COD_TERCERO, C.COD_TIPO AS COD_TIPO_TERCERO, T.NOMBRE, TT.TIPO
+FROM TB_CENTROS C JOIN TB_TERCEROS T ON T.COD_TERCERO = C.COD_TERCERO
+LEFT JOIN TB_TIPOS_TERCERO TT ON TT.COD_TIPO_TERCERO = C.COD_TIPO;
+
+CREATE VIEW V_TERCEROS_TIPO AS
+SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_TERC_TIPO
+UNION
+SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_CENTROS_TIPO;
