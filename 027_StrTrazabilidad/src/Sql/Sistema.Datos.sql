@@ -44,19 +44,19 @@ INSERT INTO T_Empresas (Empresa, Nombre, Orden, Conexion, DelegacionDefecto, Mon
 VALUES ('EMP1', 'Empresa 1', 1, 'server=(local);database=Empresa1', '01', 'EUR', GETDATE());
 
 INSERT INTO T_Monedas (Moneda, Nombre, Abreviatura, CodigoIso, CodigoIsoAlfa, FormatoImportes, FormatoPrecios,
-    CambioPts, CambioEur, FechaCambio, Genero, ParteEnteraSingular, ParteEnteraPlural, ParteDecimalSingular,
+    CambioPts, CambioEur, Genero, ParteEnteraSingular, ParteEnteraPlural, ParteDecimalSingular,
     ParteDecimalPlural, FechaCrea)
-VALUES ('EUR', 'Euro', 'EUR', '978', 'EUR', '#,###,##0.00', '#,###,##0.00', 166.386, 1, '20020101', 'M',
+VALUES ('EUR', 'Euro', 'EUR', '978', 'EUR', '#,###,##0.00', '#,###,##0.00', 166.386, 1, 'M',
     'euro', 'euros', 'céntimo', 'céntimos', GETDATE());
 INSERT INTO T_Monedas (Moneda, Nombre, Abreviatura, CodigoIso, CodigoIsoAlfa, FormatoImportes, FormatoPrecios,
-    CambioPts, CambioEur, FechaCambio, Genero, ParteEnteraSingular, ParteEnteraPlural, ParteDecimalSingular,
+    CambioPts, CambioEur, Genero, ParteEnteraSingular, ParteEnteraPlural, ParteDecimalSingular,
     ParteDecimalPlural, FechaCrea)
-VALUES ('PTS', 'Peseta', 'PTS', '724', 'ESP', '#,###,###,##0', '#,###,###,##0', 1, 0.00601012, '20020101', 'F',
+VALUES ('PTS', 'Peseta', 'PTS', '724', 'ESP', '#,###,###,##0', '#,###,###,##0', 1, 0.00601012, 'F',
     'peseta', 'pesetas', '', '', GETDATE());
 
 -- The version of StrTrazabilidad.exe these tables belong to (AssemblyVersion, 1.0.0.0 unless the
 -- project sets another): a lower one makes the start offer the structure check.
-INSERT INTO T_Version (Version, Fecha, Equipo) VALUES ('1.0.0.0', GETDATE(), HOST_NAME());
+INSERT INTO T_Version (Version, Fecha) VALUES ('1.0.0.0', GETDATE());
 
 -- StrAuth: environment, applications (Aplicacion = the assembly that signs in), profile ADMIN of
 -- user ADMIN in each, one role, one tree with one branch the role grants.
