@@ -106,7 +106,7 @@ CREATE TABLE ARTICULOS (
     COD_EST4 varchar(20),
     CODIGO_REMOTO varchar(20),
     EsEnvase bit,
-    ETI_TEXTO_20 varchar(50),
+    ETI_TEXTO_20 varchar(100),
     PESO_MEDIO decimal(18,4),
     EXP_PESO_MAX decimal(18,4),
     TIPO_PRECIO varchar(20),
@@ -117,8 +117,16 @@ CREATE TABLE ARTICULOS (
     COD_CORTO varchar(20),
     LINEA_PR int,
     CCoste_C1 decimal(18,4),
+    TIPO_CAJA varchar(20),
+    UTIL_LIMPIEZA varchar(50),
+    ORDEN_LINEA int,
+    FORZAR_ORI_PESAJE varchar(50),
+    FORZAR_ORI_ALMACEN varchar(50),
     Clase varchar(50),
     STOCK_MIN decimal(18,4),
+    CH_PIEZAS_COMO_PESO bit,
+    CH_PIEZAS_COMO_UD bit,
+    CH_ETI_CONTINUO bit,
     CH_VENTAS bit,
     ArtGen varchar(50),
     PVP_MIN decimal(18,4),
@@ -141,7 +149,6 @@ CREATE TABLE ARTICULOS (
     Tara_Bqta decimal(18,4),
     TIPO_PALET varchar(20),
     ENVASE varchar(50),
-    TIPO_CAJA varchar(20),
     FactorCalculoUd decimal(18,4),
     DIAS_CADUCIDAD_FRESCO int,
     StockPorSaldos decimal(18,4),
@@ -161,6 +168,9 @@ CREATE TABLE ARTICULOS (
     N_ETI_EXPE int,
     ART_FACTURACION varchar(50),
     AlbVLineaPorCadaUd decimal(18,4),
+    DIAS_PREF int,
+    PORC_TASA decimal(18,4),
+    MESES_CADUCIDAD_CONG int,
     PRIMARY KEY (Cod_Articulo)
 );
 
@@ -422,6 +432,30 @@ CREATE TABLE ELEM_RECEPCION (
     FECHAREC datetime,
     ParteDestino varchar(50),
     COD_PEDIDO varchar(20),
+    CONT_ET int,
+    DestinoDetalle varchar(50),
+    NumUnidades int,
+    SERIEPRORIGEN varchar(50),
+    DestinoClasificador varchar(50),
+    NumCajas int,
+    TERCERO_INTERNO varchar(50),
+    COD_TRAZAB varchar(20),
+    PAIS_SACRIFICIO varchar(50),
+    TipoPalet varchar(20),
+    CLASIFICACION varchar(50),
+    PAIS_DESPIECE varchar(50),
+    NRS_DESPIECE varchar(50),
+    SEXO varchar(50),
+    FECHACREA datetime,
+    CantidadOrigen decimal(18,4),
+    FechaOrigen datetime,
+    MatVId varchar(50),
+    NetoOrigen decimal(18,4),
+    PesoReal decimal(18,4),
+    FechaDestino datetime,
+    MatVLinea varchar(50),
+    NetoDestino decimal(18,4),
+    TIPO_PR varchar(20),
     PRIMARY KEY (ID)
 );
 
@@ -765,6 +799,7 @@ CREATE TABLE PERSONAL (
     CH_AGENTE bit,
     CH_REPARTIDOR bit,
     VEHICULO varchar(50),
+    TIPO_ARTICULO varchar(20),
     PRIMARY KEY (COD_PERSONAL)
 );
 
@@ -938,7 +973,17 @@ CREATE TABLE P_Ordenacion (
 CREATE TABLE P_OrdenProd (
     OrdenProd varchar(50),
     Nombre varchar(100),
-    Fecha datetime
+    Fecha datetime,
+    LoteDespiece varchar(30),
+    PaisOrigen varchar(50),
+    PaisCrianza varchar(50),
+    FechaSacrificio datetime,
+    PaisSacrificio varchar(50),
+    NrsSacrificio varchar(50),
+    TipoAnimal varchar(20),
+    LoteSacrificio varchar(30),
+    PaisDespiece varchar(50),
+    NrsDespiece varchar(50)
 );
 
 CREATE TABLE P_OrdenProdPt (
@@ -985,6 +1030,9 @@ CREATE TABLE P_OrdenProdPt (
     kgPrevision decimal(18,4),
     Origen varchar(50),
     Destino varchar(50),
+    PalesProd varchar(50),
+    CajasProd int,
+    UnidadesProd varchar(50),
     PRIMARY KEY (OrdenProd, Plantilla, Fase, Linea, Detalle)
 );
 
@@ -1409,7 +1457,8 @@ CREATE TABLE TbControlTiempos (
     OPERACION varchar(50),
     Observacion text,
     CreadoPor varchar(50),
-    CreadoFecha datetime
+    CreadoFecha datetime,
+    AnuladoPor varchar(50)
 );
 
 CREATE TABLE TbControlTiemposOperaciones (
@@ -1419,11 +1468,21 @@ CREATE TABLE TbControlTiemposOperaciones (
 
 CREATE TABLE TbDesgloseObs (
     ObsDesglose varchar(50),
-    DESCRIPCION varchar(100)
+    DESCRIPCION varchar(100),
+    Orden int
 );
 
 CREATE TABLE TbEtapas (
-    DESCRIPCION varchar(100)
+    DESCRIPCION varchar(100),
+    DuracionDias decimal(18,4),
+    Orden int,
+    DuracionHoras decimal(18,4),
+    Etapa varchar(50),
+    ControlPesoEntrada bit,
+    ControlPesoSalida bit,
+    ControlTiempos bit,
+    FmtEtiEntrada varchar(50),
+    FmtEtiSalida varchar(50)
 );
 
 CREATE TABLE TbPartidas (
@@ -1526,6 +1585,54 @@ CREATE TABLE TB_ALBC_CAB (
     Expediente varchar(50),
     Tarifa varchar(50),
     TIPO varchar(20),
+    G_CONTACTO varchar(50),
+    G_DIRECCION varchar(50),
+    G_CDPOSTAL varchar(50),
+    G_COD_PROVINCIA varchar(50),
+    G_PROVINCIA varchar(50),
+    G_TELEFONO varchar(50),
+    G_EMAIL varchar(50),
+    BRUTO_DIV decimal(18,4),
+    REF_ORIGEN varchar(50),
+    DESCL_DIV decimal(18,4),
+    PROV_ORIGEN varchar(50),
+    DESCC_DIV decimal(18,4),
+    PEDIDO_POR varchar(50),
+    CENTRO_COSTE varchar(20),
+    IRPF_DIV decimal(18,4),
+    CENTRO_COSTE2 varchar(20),
+    TOTAL_DIV decimal(18,4),
+    BRUTO_PTS decimal(18,4),
+    CENTRO_COSTE3 varchar(20),
+    CH_EXPORTADO bit,
+    DESCL_PTS decimal(18,4),
+    CONDICIONES text,
+    DESCC_PTS decimal(18,4),
+    BASE_PTS decimal(18,4),
+    FECHA_DES datetime,
+    FECHA_CAD datetime,
+    IVA_PTS decimal(18,4),
+    IRPF_PTS decimal(18,4),
+    LOTE_DES varchar(30),
+    LOTE_ORIGEN varchar(30),
+    TOTAL_PTS decimal(18,4),
+    BRUTO_EUR decimal(18,4),
+    PARTIDAT varchar(50),
+    CH_CL_TEMP bit,
+    DESCL_EUR decimal(18,4),
+    CL_TEMP_TEXTO varchar(100),
+    DESCC_EUR decimal(18,4),
+    CL_TEMP_NO_APTO decimal(18,4),
+    IVA_EUR decimal(18,4),
+    CH_CL_PH bit,
+    IRPF_EUR decimal(18,4),
+    CL_PH_TEXTO varchar(100),
+    TOTAL_EUR decimal(18,4),
+    CL_PH_NO_APTO varchar(50),
+    UDS decimal(18,4),
+    FechaSincroRoss datetime,
+    FechaSincroSGI datetime,
+    REF_SGI varchar(50),
     PRIMARY KEY (COD_PEDIDO)
 );
 
@@ -1560,6 +1667,27 @@ CREATE TABLE TB_ALBC_LIN (
     IVA_DIV decimal(18,4),
     DESCRIPCION varchar(100),
     BASE_EUR decimal(18,4),
+    TIPO_IRPF varchar(20),
+    BRUTO_DIV decimal(18,4),
+    DESCL_DIV decimal(18,4),
+    DESCC_DIV decimal(18,4),
+    DIVISA varchar(5),
+    RegIva varchar(50),
+    IRPF_DIV decimal(18,4),
+    TOTAL_DIV decimal(18,4),
+    BRUTO_PTS decimal(18,4),
+    DESCL_PTS decimal(18,4),
+    DESCC_PTS decimal(18,4),
+    BASE_PTS decimal(18,4),
+    IVA_PTS decimal(18,4),
+    IRPF_PTS decimal(18,4),
+    TOTAL_PTS decimal(18,4),
+    BRUTO_EUR decimal(18,4),
+    DESCL_EUR decimal(18,4),
+    DESCC_EUR decimal(18,4),
+    IVA_EUR decimal(18,4),
+    IRPF_EUR decimal(18,4),
+    TOTAL_EUR decimal(18,4),
     PRIMARY KEY (COD_PEDIDO, NUM_LINEA)
 );
 
@@ -1872,7 +2000,7 @@ CREATE TABLE TB_BASCULAS (
     TIPO_BASCULA varchar(20),
     Puerto int,
     Configuracion varchar(50),
-    Milisegundos varchar(50),
+    Milisegundos int,
     TipoRegistro varchar(20),
     PRIMARY KEY (Puesto, Bascula)
 );
@@ -1887,6 +2015,10 @@ CREATE TABLE TB_BASCULAS_TIPOS (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observaciones text,
+    CadenaSolicitud varchar(50),
+    CaracteresAnular varchar(50),
+    CaracterInestable varchar(50),
+    SegundosEsperaPesoEstable int,
     PRIMARY KEY (Tipo_Bascula)
 );
 
@@ -1935,13 +2067,21 @@ CREATE TABLE TB_CABFACT (
     VENCIMIENTO_REAL datetime,
     IMP_P_VERDE_DIV decimal(18,4),
     FACTURADO_HASTA datetime,
-    INTRA_CODENTA varchar(50)
+    INTRA_CODENTA varchar(50),
+    COD_CENTRO varchar(20),
+    Base_Eur decimal(18,4),
+    Total_Eur decimal(18,4),
+    IdContrato int,
+    FECHAANULACION datetime,
+    FECHA_ANULACION datetime,
+    FECHA_CIERRE datetime
 );
 
 CREATE TABLE TB_CABFACTC (
     P_DESC1 decimal(18,4),
     COD_FACTURA varchar(20),
-    FORMA_COBRO_PREV varchar(50)
+    FORMA_COBRO_PREV varchar(50),
+    COD_TERCERO varchar(20)
 );
 
 CREATE TABLE TB_CABLIQ (
@@ -1978,7 +2118,10 @@ CREATE TABLE TB_CABLIQ (
     KG_VIVO decimal(18,4),
     KG_CANAL decimal(18,4),
     COMPRA_VIVO varchar(50),
-    TTE_BASE_EUR decimal(18,4)
+    BASE_ decimal(18,4),
+    RET_ varchar(50),
+    TTE_BASE_EUR decimal(18,4),
+    ID_PAGO3 int
 );
 
 CREATE TABLE TB_CAJAS (
@@ -2074,7 +2217,8 @@ CREATE TABLE TB_CENTROS (
     ESCALERA varchar(50),
     PISO varchar(50),
     LETRA varchar(50),
-    Pais varchar(4)
+    Pais varchar(4),
+    FechaAnulacion datetime
 );
 
 CREATE TABLE TB_CENTROS_CLI (
@@ -2107,7 +2251,9 @@ CREATE TABLE TB_CLASES_PESO (
 );
 
 CREATE TABLE TB_CLASIFICACION (
-    CODIGO varchar(20)
+    CODIGO varchar(20),
+    TIPO varchar(20),
+    ORDEN int
 );
 
 CREATE TABLE TB_COBROS (
@@ -2166,7 +2312,8 @@ CREATE TABLE TB_CONTADORES (
 
 CREATE TABLE TB_CONTADOR_ALFA (
     bloqueo varchar(50),
-    ID int
+    ID int,
+    EJERCICIO varchar(4)
 );
 
 CREATE TABLE TB_CREDITOS (
@@ -2177,7 +2324,24 @@ CREATE TABLE TB_CREDITOS (
     seguro decimal(18,4),
     IMP_CONCEDIDO decimal(18,4),
     DIAS_PMC int,
-    IMPAGADO decimal(18,4)
+    IMPAGADO decimal(18,4),
+    TARIFA varchar(50),
+    IMP_ASEGURADO decimal(18,4),
+    NOMBRE varchar(100),
+    COD_CENTRO varchar(20),
+    COD_TIPO varchar(20),
+    DIRECCION varchar(100),
+    POBLACION varchar(100),
+    PROVINCIA varchar(50),
+    CDPOSTAL varchar(10),
+    TELEFONO1 varchar(20),
+    FAX varchar(50),
+    CONTACTO varchar(50),
+    RUTA varchar(100),
+    EMAIL varchar(100),
+    ORDEN_RUTA int,
+    CARTERA varchar(50),
+    NEGOCIADO varchar(50)
 );
 
 CREATE TABLE TB_DELEGACIONES (
@@ -2201,6 +2365,7 @@ CREATE TABLE TB_DELEGACIONES (
     REG_MERCANTIL varchar(50),
     EAN2 varchar(50),
     N_REG_SANITARIO varchar(30),
+    PROVINCIA varchar(50),
     PRIMARY KEY (Empresa, Delegacion)
 );
 
@@ -2265,6 +2430,11 @@ CREATE TABLE TB_DEPO_CAB (
     CodPropietario varchar(20),
     CentroPropietario varchar(50),
     TIPO_DOC_ADUANA varchar(20),
+    TIPO_DESTINAT varchar(20),
+    DESTINATARIO varchar(50),
+    NOMBRE_DESTINAT varchar(100),
+    CENTRO_DESTINAT varchar(50),
+    NOMBRE_CLIENTE varchar(100),
     PRIMARY KEY (COD_DEPO)
 );
 
@@ -2351,7 +2521,8 @@ CREATE TABLE TB_DEPO_ELEM_PROC (
     Observaciones text,
     FechaHora datetime,
     FechaRegistro datetime,
-    Usuario varchar(20)
+    Usuario varchar(20),
+    IdReg int
 );
 
 CREATE TABLE TB_DEPO_LIN (
@@ -2431,7 +2602,12 @@ CREATE TABLE TB_DESCRIP_ARTICULOS (
     ORDEN_AGRUPACION int,
     COD_CENTRO varchar(20),
     NOMBRE varchar(100),
-    PESO_MEDIO decimal(18,4)
+    PESO_MEDIO decimal(18,4),
+    DCF varchar(50),
+    OBSERVACION text,
+    UDS_CAJA int,
+    MCC varchar(50),
+    DCP varchar(50)
 );
 
 CREATE TABLE TB_DESCRIP_ARTICULOS2 (
@@ -2444,7 +2620,9 @@ CREATE TABLE TB_DESCRIP_ARTICULOS2 (
     UDS_CAJA int,
     TipoPalet varchar(20),
     TARA_BQTA decimal(18,4),
-    TipoCaja varchar(20)
+    TipoCaja varchar(20),
+    NOMBRE varchar(100),
+    OBSERVACION text
 );
 
 CREATE TABLE TB_DESPIECES (
@@ -2558,7 +2736,9 @@ CREATE TABLE TB_ELEM_PEDIDO (
     DESC2 decimal(18,4),
     DESC3 decimal(18,4),
     DESC4 decimal(18,4),
-    DESC5 decimal(18,4)
+    DESC5 decimal(18,4),
+    OP_Codigo varchar(50),
+    OP_Linea varchar(50)
 );
 
 CREATE TABLE TB_ENVASES (
@@ -2572,6 +2752,8 @@ CREATE TABLE TB_ENVASES (
     FechaAnulacion datetime,
     Observacion text,
     CH_DESECHABLE bit,
+    CONTR_P_VERDE varchar(50),
+    DIVISA varchar(5),
     PRIMARY KEY (Cod_Envase)
 );
 
@@ -2587,7 +2769,8 @@ CREATE TABLE TB_EQUIVALENCIAS_LIN (
 
 CREATE TABLE TB_EQUIV_ART_PESO (
     ART_FIN varchar(50),
-    Mensaje varchar(100)
+    Mensaje varchar(100),
+    PESO_HASTA decimal(18,4)
 );
 
 CREATE TABLE TB_ESTR_CODIGO (
@@ -2606,7 +2789,14 @@ CREATE TABLE TB_ESTR_CODIGO_CAMPO (
 
 CREATE TABLE TB_ESTR_CODIGO_LIN (
     LINEA int,
-    Estructura varchar(50)
+    Estructura varchar(50),
+    CARACTER_INI varchar(50),
+    CARACTER_FIN varchar(50),
+    CAMPO varchar(50),
+    EQUIVALENCIA varchar(50),
+    FORMATO varchar(50),
+    COEFICIENTE varchar(50),
+    N_CODIGO int
 );
 
 CREATE TABLE TB_ETIQUETAS (
@@ -2626,7 +2816,9 @@ CREATE TABLE TB_ETIQUETAS (
 );
 
 CREATE TABLE TB_ETIQUETAS_PRED (
-    etiqueta varchar(50)
+    etiqueta varchar(50),
+    OPERACION varchar(50),
+    PUESTO varchar(3)
 );
 
 CREATE TABLE TB_ETIQ_PUESTOS (
@@ -2644,7 +2836,7 @@ CREATE TABLE TB_ETIQ_PUESTOS (
     Serie_Puerto varchar(50),
     SERIE_CONF varchar(50),
     SERIE_PAUSA varchar(50),
-    MilisegundosFinal varchar(50),
+    MilisegundosFinal int,
     CONEXION_SPA varchar(50),
     ARCHIVO_DESTINO varchar(100),
     ARCHIVO_PROGRAMA varchar(100),
@@ -2735,7 +2927,8 @@ CREATE TABLE TB_FPAGO (
 CREATE TABLE TB_FPAGO_LIN (
     FORMA_PAGO varchar(50),
     MEDIO_PAGO varchar(50),
-    DIAS_VTO int
+    DIAS_VTO int,
+    LINEA int
 );
 
 CREATE TABLE TB_GASTOS_COMPRAS (
@@ -2781,6 +2974,7 @@ CREATE TABLE TB_INCIDENCIAS_EVDEBEX (
     KG_DTO decimal(18,4),
     PRECIO_DTO decimal(18,4),
     CH_OBLIGATORIO bit,
+    CH_ALB_RECEPCION bit,
     PRIMARY KEY (Cod_Incidencia)
 );
 
@@ -2824,7 +3018,14 @@ CREATE TABLE TB_LINLIQ (
 CREATE TABLE TB_LISTADOS_PRED (
     CODIGO varchar(20),
     Tipo varchar(20),
-    TITULO varchar(100)
+    TITULO varchar(100),
+    SQL1 text,
+    SQL2 text,
+    SQL3 text,
+    GRUPO varchar(50),
+    ORDEN int,
+    FORMATO2 varchar(50),
+    FORMATO1 varchar(50)
 );
 
 CREATE TABLE TB_LISTA_IMPRESION (
@@ -2905,7 +3106,8 @@ CREATE TABLE TB_MATANZA_CAMBIO_LIN (
     ART_ORIGEN varchar(50),
     ART_MACHO varchar(50),
     ART_HEMBRA varchar(50),
-    TIPO_CAMBIO_ART varchar(20)
+    TIPO_CAMBIO_ART varchar(20),
+    LINEA int
 );
 
 CREATE TABLE TB_MATANZA_DTOS (
@@ -3022,11 +3224,22 @@ CREATE TABLE TB_PALET_EAN (
     COD_PEDIDO varchar(20),
     SSCC varchar(20),
     FechaCrea datetime,
-    UsuarioCrea varchar(50)
+    UsuarioCrea varchar(50),
+    PESO_BRUTO decimal(18,4),
+    PESO_NETO decimal(18,4),
+    TARA_PALET decimal(18,4),
+    N_CAJAS int,
+    TARA_PIEZAS decimal(18,4),
+    TARA_CAJA decimal(18,4),
+    TARA_CAJAS decimal(18,4),
+    TipoCaja varchar(20),
+    TipoPalet varchar(20)
 );
 
 CREATE TABLE TB_PALET_EAN_LIN (
-    COD_PEDIDO varchar(20)
+    COD_PEDIDO varchar(20),
+    SSCC varchar(20),
+    LINEA int
 );
 
 CREATE TABLE TB_PARTES (
@@ -3058,6 +3271,9 @@ CREATE TABLE TB_PARTES (
     Serie varchar(10),
     FAMILIA varchar(50),
     NRS_SALA varchar(50),
+    FECHA_RECEPCION datetime,
+    COD_PROVEEDOR varchar(20),
+    COD_CLIENTE varchar(20),
     PRIMARY KEY (PARTE)
 );
 
@@ -3270,7 +3486,9 @@ CREATE TABLE TB_PRECIOS_TESTIGO (
     Fecha datetime,
     ARTICULO_REF varchar(50),
     PRECIO_TESTIGO decimal(18,4),
-    DIVISA varchar(5)
+    DIVISA varchar(5),
+    PRECIO_LONJA_VIVO decimal(18,4),
+    PRECIO_LONJA_CANAL decimal(18,4)
 );
 
 CREATE TABLE TB_PROCESOS (
@@ -3425,6 +3643,8 @@ CREATE TABLE TB_TARIFAS (
     CH_BUSCAR_PRECIO bit,
     TARIFA_BASE varchar(50),
     PORC_DTO_BASE decimal(18,4),
+    CH_MAQUILA bit,
+    TIPO_TARIFA varchar(20),
     PRIMARY KEY (Empresa, Tarifa)
 );
 
@@ -3550,7 +3770,12 @@ CREATE TABLE TB_TERC_DTO (
 
 CREATE TABLE TB_TERC_MATANZA (
     COD_TERCERO varchar(20),
-    TIPO_CAMBIO_ART varchar(20)
+    TIPO_CAMBIO_ART varchar(20),
+    TIPO_COMPRA varchar(20),
+    CH_APLICAR_DESCUENTOS bit,
+    PORC_RENDIMIENTO decimal(18,4),
+    INCR_VIVO varchar(50),
+    INCR_CANAL varchar(50)
 );
 
 CREATE TABLE TB_TERC_PROMOCION (
@@ -3630,7 +3855,7 @@ CREATE TABLE TB_TIPOS_TERCERO (
     TIPO_FRA varchar(20),
     EMPRESA_NEXUS varchar(50),
     CENTRO_COSTE varchar(20),
-    ControlLineasExp varchar(50),
+    ControlLineasExp bit,
     PRIMARY KEY (COD_TIPO_TERCERO)
 );
 
@@ -3792,7 +4017,10 @@ CREATE TABLE UT_ReglasGrid (
     Expresion varchar(50),
     ESTILO varchar(50),
     FilaCompleta bit,
-    MostrarError bit
+    MostrarError bit,
+    TipoLista varchar(20),
+    CodLista varchar(20),
+    Equipo varchar(50)
 );
 
 CREATE TABLE ZA_COLUMNAS (
@@ -3804,7 +4032,60 @@ CREATE TABLE ZA_COLUMNAS (
 
 CREATE TABLE ZE_EXPORT_CAB (
     CODIGO varchar(20),
-    Nombre varchar(100)
+    Nombre varchar(100),
+    ARCHIVO varchar(100),
+    CONDICION text,
+    EJECUTAR_SQL1_OK varchar(50),
+    EJECUTAR_SQL2_OK varchar(50),
+    EJECUTAR_SQL3_OK varchar(50),
+    EJECUTAR_SQL1_KO varchar(50),
+    EJECUTAR_SQL2_KO varchar(50),
+    MENSAJE_OK varchar(100),
+    MENSAJE_KO varchar(100),
+    SEP_DECIMAL varchar(50),
+    REEMPLAZAR varchar(50),
+    ANEXAR varchar(50),
+    CONEX_TIPO varchar(50),
+    CONEX_CADENA varchar(50),
+    CONEX_SQLTABLAS varchar(50),
+    CONEX_FMT_FECHAS datetime,
+    CONEX_FMT_F_HORAS varchar(50),
+    CONEX_DELIM_FECHAS datetime,
+    CONEX_COMODIN varchar(50),
+    PREGUNTAR_ARCHIVO varchar(50),
+    DESTINO_BBDD varchar(100),
+    PREGUNTAR_BBDD varchar(50),
+    DEST_ORIGEN varchar(50),
+    DEST_TIPO varchar(50),
+    DEST_CADENA varchar(50),
+    DEST_SQLTABLAS varchar(50),
+    DEST_FMT_FECHAS datetime,
+    DEST_FMT_F_HORAS varchar(50),
+    DEST_DELIM_FECHAS datetime,
+    DEST_COMODIN varchar(50),
+    ENVIAR_LPT varchar(50),
+    PROGRAMA_OK varchar(50),
+    PROGRAMA_KO varchar(50),
+    ENVIAR_COM varchar(50),
+    NUMERO_COM int,
+    CONFIG_COM varchar(50),
+    ENVIAR_EMAIL varchar(50),
+    EMAIL_DESTINO varchar(100),
+    EMAIL_ASUNTO varchar(100),
+    EMAIL_SERVIDOR varchar(100),
+    EMAIL_PREVISUALIZAR varchar(100),
+    EMAIL_DE varchar(100),
+    EMAIL_CC varchar(100),
+    EMAIL_CCO varchar(100),
+    EMAIL_ADJUNTO varchar(100),
+    EMAIL_PUERTO varchar(100),
+    EMAIL_SSL varchar(100),
+    EMAIL_USUARIO varchar(100),
+    EMAIL_PASSWORD varchar(100),
+    CODIFICACION varchar(20),
+    VISUALIZAR varchar(50),
+    BORRAR_VACIO varchar(50),
+    CAPITULO varchar(50)
 );
 
 CREATE TABLE ZE_EXPORT_OBJ (
@@ -3812,7 +4093,18 @@ CREATE TABLE ZE_EXPORT_OBJ (
     CODIGO varchar(20),
     SECCION int,
     Orden int,
-    TIPO varchar(20)
+    TIPO varchar(20),
+    VALOR text,
+    FORMATO varchar(50),
+    ES_NUMERO varchar(50),
+    OMITIR_CERO bit,
+    FMT_POSITIVO varchar(50),
+    FMT_NEGATIVO varchar(50),
+    LONGITUD varchar(50),
+    ALINEACION varchar(50),
+    CARACTER_RELLENO varchar(50),
+    CONDICION text,
+    ES_FECHA datetime
 );
 
 CREATE TABLE ZE_EXPORT_SECC (
@@ -3820,7 +4112,27 @@ CREATE TABLE ZE_EXPORT_SECC (
     CODIGO varchar(20),
     ORDEN int,
     NOMBRE varchar(100),
-    TIPO varchar(20)
+    TIPO varchar(20),
+    CAMPOS1 text,
+    CAMPOS2 text,
+    CAMPOS3 text,
+    TABLAS varchar(50),
+    RELACION varchar(50),
+    CONDICION text,
+    AGRUPACION varchar(50),
+    ORDENACION varchar(50),
+    TIPO_DATOS varchar(20),
+    SALTO_LINEA varchar(50),
+    SEPARADOR_CAMPOS varchar(50),
+    SEP_INICIAL varchar(50),
+    SEP_FINAL varchar(50),
+    SUBSECCION varchar(50),
+    COND_SUBSECCION varchar(50),
+    COND_ACT_SUBSECC varchar(50),
+    CAMPO_UNICO varchar(50),
+    MIN_LINEAS varchar(50),
+    MAX_LINEAS varchar(50),
+    ISQL text
 );
 
 -- Views the partner lists read: a partner with each of its types (its default type and the
