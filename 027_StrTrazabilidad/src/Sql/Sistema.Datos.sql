@@ -1,6 +1,6 @@
 -- Sistema.Datos.sql: the rows a first start needs in the system database, and nothing more.
--- Sign-in: user ADMIN, password admin (stored as typed: S_Usuarios.Password is compared by the
--- identification code, which has no hashing function of its own in the sources).
+-- Sign-in: user ADMIN, password admin (stored as typed: the identification compares
+-- S_Usuarios.Password with what is typed, no hashing).
 -- No FechaLimite and no T_Modulos activation code are shipped: those checks stay in force.
 -- Plain T-SQL; one statement per ';' at a line end.
 
@@ -30,8 +30,8 @@ VALUES ('ADMIN', 'Administrador',
     1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1);
 
 INSERT INTO S_Usuarios (Usuario, Password, Perfil, Descripcion, Nombre, Mostrar, EmpresaDefecto, AccesoSeguridad,
-    Departamento, FechaCrea)
-VALUES ('ADMIN', 'admin', 'ADMIN', 'Administrador', 'Administrador', 1, 'EMP1', 1, 'ADM', GETDATE());
+    Administrador, Departamento, FechaCrea)
+VALUES ('ADMIN', 'admin', 'ADMIN', 'Administrador', 'Administrador', 1, 'EMP1', 1, 1, 'ADM', GETDATE());
 
 INSERT INTO S_Acceso (Usuario, Empresa, Perfil) VALUES ('ADMIN', 'EMP1', 'ADMIN');
 

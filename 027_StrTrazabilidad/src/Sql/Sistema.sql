@@ -450,6 +450,7 @@ CREATE TABLE S_Usuarios (
     Observacion text,
     IdUsuario int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Nombre varchar(100),
+    Administrador bit,
     UNIQUE (Usuario)
 );
 
