@@ -192,7 +192,10 @@ CREATE TABLE ContratosCab (
     VigenteDesde datetime,
     DocumentoGenerar varchar(50),
     Tarifa varchar(50),
-    Moneda varchar(5)
+    Moneda varchar(5),
+    IdTipo int,
+    TipoTercero varchar(20),
+    CodCentro varchar(20)
 );
 
 CREATE TABLE ContratosLin (
@@ -219,6 +222,15 @@ CREATE TABLE ContratosLin (
     PrecioNetoEur decimal(18,4),
     ImporteEur decimal(18,4),
     IdRen int,
+    Periodo varchar(50),
+    TipoPrecio varchar(20),
+    CantidadDoc decimal(18,4),
+    MinimoDoc decimal(18,4),
+    MaximoDoc decimal(18,4),
+    MinimoPeriodo decimal(18,4),
+    MaximoPeriodo decimal(18,4),
+    MinimoTotal decimal(18,4),
+    MaximoTotal decimal(18,4),
     PRIMARY KEY (IdContrato, Linea)
 );
 
@@ -849,6 +861,7 @@ CREATE TABLE P_InventarioCajas (
     DestinoFinal varchar(50),
     FechaAsignacion datetime,
     CajasTorre int,
+    TipoCaja varchar(20),
     PRIMARY KEY (IdCaja)
 );
 
@@ -887,7 +900,11 @@ CREATE TABLE P_LotesBloqueados (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
-    Observaciones text
+    Observaciones text,
+    FechaBloqueo datetime,
+    UsuarioBloqueo varchar(50),
+    IdMotivo int,
+    FechaLiberacion datetime
 );
 
 CREATE TABLE P_LotesCriterios (
@@ -1013,15 +1030,15 @@ CREATE TABLE P_OrdenProdPt (
     LineaPedido varchar(50),
     LineaProduccion varchar(50),
     Estado varchar(20),
-    Pales varchar(50),
+    Pales int,
     Cajas int,
     Peso_kg decimal(18,4),
     Linea_OT int,
     Recursos varchar(50),
     Personas varchar(50),
     kg_Minuto decimal(18,4),
-    PalesPedido varchar(50),
-    PalesPrevision varchar(50),
+    PalesPedido int,
+    PalesPrevision int,
     CajasPedido int,
     CajasPrevision int,
     UdPedido varchar(50),
@@ -1030,9 +1047,10 @@ CREATE TABLE P_OrdenProdPt (
     kgPrevision decimal(18,4),
     Origen varchar(50),
     Destino varchar(50),
-    PalesProd varchar(50),
-    CajasProd int,
     UnidadesProd varchar(50),
+    CajasProd int,
+    PalesProd int,
+    kgProd decimal(18,4),
     PRIMARY KEY (OrdenProd, Plantilla, Fase, Linea, Detalle)
 );
 
@@ -1063,7 +1081,19 @@ CREATE TABLE P_PaletsAut (
     Orden int,
     NumCajasPrevistas int,
     CajasVacias int,
-    Id int
+    Id int,
+    IdGeneracion int,
+    OrdenTrabajo varchar(50),
+    FechaProd datetime,
+    LineaPedido varchar(50),
+    TipoCliente varchar(20),
+    Cliente varchar(50),
+    Centro varchar(50),
+    Plataforma varchar(50),
+    CodArticulo varchar(20),
+    CajasFaltan int,
+    UdCaja int,
+    Picos int
 );
 
 CREATE TABLE P_PaletsAutLin (
@@ -1088,6 +1118,10 @@ CREATE TABLE P_Procesos (
     FechaAnulacion datetime,
     Observacion text,
     TipoTr varchar(20),
+    TipoRegUnidad varchar(20),
+    TipoRegProducto varchar(20),
+    TipoEntrada varchar(20),
+    TipoSalida varchar(20),
     PRIMARY KEY (Proceso)
 );
 
@@ -1421,7 +1455,8 @@ CREATE TABLE RH_TERMINALES (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
-    Observacion text
+    Observacion text,
+    Estructura varchar(50)
 );
 
 CREATE TABLE TbAlbVObs (
@@ -3737,6 +3772,8 @@ CREATE TABLE TB_TERCEROS (
     ALAR_ALBV_EXPE varchar(50),
     MV_IdTarifa varchar(50),
     MV_Plus varchar(50),
+    EMAIL varchar(100),
+    WWW varchar(100),
     PRIMARY KEY (COD_TERCERO)
 );
 
@@ -3994,6 +4031,9 @@ CREATE TABLE UT_ProcesoArchivos (
     Accion varchar(50),
     RutaOk varchar(100),
     RutaKo varchar(100),
+    Ruta varchar(100),
+    Filtro varchar(50),
+    SegundosComprobacion int,
     PRIMARY KEY (Proceso)
 );
 
@@ -4133,6 +4173,95 @@ CREATE TABLE ZE_EXPORT_SECC (
     MIN_LINEAS varchar(50),
     MAX_LINEAS varchar(50),
     ISQL text
+);
+
+CREATE TABLE ZX_Campos (
+    Plantilla varchar(50) NOT NULL,
+    Campo varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Accion varchar(50),
+    Multilinea bit,
+    Pagina varchar(50),
+    Cache bit,
+    Tipo varchar(20),
+    X1_cm decimal(18,4),
+    Y1_cm decimal(18,4),
+    X2_cm decimal(18,4),
+    Y2_cm decimal(18,4),
+    RegEx varchar(255),
+    CampoAlternativo varchar(50),
+    PRIMARY KEY (Plantilla, Campo)
+);
+
+CREATE TABLE ZX_Documentos (
+    IdDoc int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Ruta varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    IdSesion int,
+    NumeroPaginas int,
+    Plantilla varchar(50),
+    FechaProcesado datetime,
+    EquipoProcesado varchar(50),
+    UsuarioProcesado varchar(50),
+    Ok bit
+);
+
+CREATE TABLE ZX_Plantillas (
+    Plantilla varchar(20) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Accion varchar(50),
+    AccionKo varchar(50),
+    CadaPaginaIndependiente bit,
+    PaginaDesde int,
+    PaginaHasta int,
+    PRIMARY KEY (Plantilla)
+);
+
+CREATE TABLE ZX_Reglas (
+    Plantilla varchar(50) NOT NULL,
+    Regla varchar(50) NOT NULL,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    Condicion text,
+    PRIMARY KEY (Plantilla, Regla)
+);
+
+CREATE TABLE ZX_Sesiones (
+    IdSesion int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Equipo varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
 );
 
 -- Views the partner lists read: a partner with each of its types (its default type and the
