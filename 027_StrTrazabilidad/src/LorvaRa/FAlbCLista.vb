@@ -1,6 +1,6 @@
 Imports SW.Util
 
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Partial Friend Class FAlbCLista
     Inherits System.Windows.Forms.Form
 

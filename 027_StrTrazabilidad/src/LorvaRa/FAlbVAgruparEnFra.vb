@@ -1,52 +1,10 @@
 Imports CalriRia
 Imports StrExtensiones
 Imports SW.Util
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Partial Friend Class FAlbVAgruparEnFra
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents Label15 As System.Windows.Forms.Label
-    Public WithEvents BFacturar As System.Windows.Forms.Button
-    Public WithEvents LImporte_0 As System.Windows.Forms.Label
-    Public WithEvents L_L_0 As System.Windows.Forms.Label
-    Public WithEvents ChDirCentro As System.Windows.Forms.CheckBox
-    Public WithEvents TCampo As System.Windows.Forms.TextBox
-    Public WithEvents FrT As System.Windows.Forms.GroupBox
-    Public WithEvents OObs_1 As System.Windows.Forms.RadioButton
-    Public WithEvents OObs_0 As System.Windows.Forms.RadioButton
-    Public WithEvents ChObsImp As System.Windows.Forms.CheckBox
-    Public WithEvents ChKg As System.Windows.Forms.CheckBox
-    Public WithEvents ChComprobarCampo As System.Windows.Forms.CheckBox
-    Public WithEvents ChImprimir As System.Windows.Forms.CheckBox
-    Public WithEvents LCliente As System.Windows.Forms.Label
-    Friend WithEvents CoFechaFra As System.Windows.Forms.ComboBox
-    Public WithEvents ChComprobarPreciosCero As System.Windows.Forms.CheckBox
-    Public WithEvents TNPedido As System.Windows.Forms.TextBox
-    Public WithEvents Label16 As System.Windows.Forms.Label
-    Public WithEvents OCliente_3 As System.Windows.Forms.RadioButton
-    Public WithEvents OOrden_4 As System.Windows.Forms.RadioButton
-    Public WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents CoDelegacion As System.Windows.Forms.ComboBox
-    Friend WithEvents CoEsPe As System.Windows.Forms.ComboBox
-    Public WithEvents Label17 As System.Windows.Forms.Label
-    Public WithEvents OClienteFicha As System.Windows.Forms.RadioButton
-    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
-    Friend WithEvents TSB_RehacerLista As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents TSB_Cerrar As System.Windows.Forms.ToolStripButton
-    Public WithEvents CoAbonos As System.Windows.Forms.ComboBox
-    Public WithEvents Label18 As System.Windows.Forms.Label
-    Public WithEvents TAgencia As System.Windows.Forms.TextBox
-    Public WithEvents Label19 As System.Windows.Forms.Label
-    Public WithEvents BAgencia As System.Windows.Forms.Button
-    Public WithEvents TSerieAlb As System.Windows.Forms.TextBox
-    Public WithEvents Label20 As System.Windows.Forms.Label
-    Public WithEvents Label21 As System.Windows.Forms.Label
-    Public WithEvents ChDescripcionLineas As System.Windows.Forms.CheckBox
-    Public WithEvents Label22 As System.Windows.Forms.Label
-    Public WithEvents TNumero As System.Windows.Forms.TextBox
-    Public WithEvents ChOmitirEnvases As System.Windows.Forms.CheckBox
-    Public WithEvents ChAlbaranesCero As System.Windows.Forms.CheckBox
 
     Private Sub FAlbVAgruparEnFra_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Try

@@ -9,11 +9,10 @@ Imports CalriRia.__Core
 Imports StrExtensiones
 
 
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Partial Public Class FAlbVLista
     Inherits System.Windows.Forms.Form
 
-    Private _StrGrid As DorraLor.XtraGridManager
 
     ''' <summary>
     ''' Merges the selected closed sale notes into one new closed note. It checks that they share

@@ -369,8 +369,6 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Friend WithEvents BOffice As DevExpress.XtraEditors.SimpleButton
-    Private _office As StrOffice.__Apps
 
     Private Sub BOffice_Click(sender As Object, e As EventArgs)
         Try
@@ -407,8 +405,6 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Friend WithEvents GenerarHtmlMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GenerarExcelMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     Private Sub GenerarExcelMenuItem_Click(sender As Object, e As EventArgs)
         Try

@@ -18,25 +18,16 @@ Imports DevExpress.XtraGrid
 Imports DrameZa
 
 
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Partial Public Class FMatanzaPorcino
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents MeImprimir As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents MeIncidencias As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents BImprimirMenu As System.Windows.Forms.Button
-    Public WithEvents LInfo As System.Windows.Forms.Label
-    Public WithEvents TCodTercero As System.Windows.Forms.TextBox
-    Public WithEvents BIncidencias As System.Windows.Forms.Button
-    Public WithEvents TFechaTransfFin As System.Windows.Forms.TextBox
-    Public WithEvents TFechaTransfIni As System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' This table name is placed unquoted into every query in this form, so it must be set before
     ''' any handler runs.
     ''' </summary>
     Dim _TablaMat As String
-    Dim _StrGrid As XtraGridManager
 
 
 #Region "	EVENTOS"

@@ -1,4 +1,4 @@
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Partial Class FMatanzaPorcinoRegistrarPartida
     Inherits System.Windows.Forms.Form
 

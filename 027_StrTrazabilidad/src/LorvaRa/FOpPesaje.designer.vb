@@ -1,4 +1,4 @@
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Partial Class FOpPesaje
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Partial Class FTercerosCentro
     Inherits System.Windows.Forms.Form
 

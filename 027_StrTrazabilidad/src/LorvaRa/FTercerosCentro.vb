@@ -6,7 +6,7 @@ Imports DevExpress.XtraEditors
 Imports DorraLor.__XtraForm
 Imports DevExpress.XtraEditors.Controls
 
-Namespace LorvaRa
+Namespace StrTrazabilidad
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Friend Class FTercerosCentro
     Inherits System.Windows.Forms.Form

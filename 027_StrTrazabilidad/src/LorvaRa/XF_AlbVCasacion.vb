@@ -11,19 +11,13 @@ Imports CalriRia
 Imports CalriRia.__Core.__Empresa.__Maestros.Trazas.__Articulo
 Imports StrExtensiones
 
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Partial Public Class XF_AlbVCasacion
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Friend WithEvents LSeleccionadosEdi As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents LSeleccionadosStr As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ProgressBarC As DevExpress.XtraEditors.ProgressBarControl
-    Friend WithEvents LInfo As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents CoSgi As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents ChSoloEnvasesEdi As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents ChIncluirEnvases As DevExpress.XtraEditors.CheckEdit
 
-    Private _gridCabCasadosTemp As XtraGridManager 'Grid que se encuentra en el tab de Casados. Contiene los albv ya casados (tabla principal EDI AlbvCab)
     Private _gridCabPteCasar As XtraGridManager 'GridManager de albaranes pendientes de casar
     Private _gridLinPteCasar As XtraGridManager 'Grígo de líneas albv pendientes de casar
     Private _gridCabEdi As XtraGridManager 'Grid de albaranes EDI  importados

@@ -1,4 +1,4 @@
-Namespace StrTrazabilidad
+Namespace LorvaRa
 Partial Public Class FMain
     Inherits System.Windows.Forms.Form
 

@@ -3,7 +3,7 @@ Imports StrExtensiones.Extensiones
 Imports StrTrazabilidad.StrT
 Imports CalriRia.__Core
 
-Namespace StrTrazabilidad
+Namespace LorvaRa
 Partial Public Class FMain
     Inherits System.Windows.Forms.Form
 

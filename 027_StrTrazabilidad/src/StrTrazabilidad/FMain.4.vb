@@ -6,7 +6,7 @@ Imports SW.Util
 Imports Util = SW.Util
 Imports FGrDatos = SW.FGrDatos
 
-Namespace StrTrazabilidad
+Namespace LorvaRa
 Partial Public Class FMain
     Inherits System.Windows.Forms.Form
 

@@ -5,7 +5,7 @@ Imports CalriRia
 Imports DorraLor
 Imports SW
 
-Namespace StrTrazabilidad
+Namespace LorvaRa
 Partial Public Class FMain
     Inherits Form
 

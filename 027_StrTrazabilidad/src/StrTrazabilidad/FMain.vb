@@ -2,7 +2,7 @@ Imports DevExpress.XtraEditors
 Imports SW
 Imports StrLib
 
-Namespace StrTrazabilidad
+Namespace LorvaRa
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FMain
     Inherits System.Windows.Forms.Form

@@ -18,7 +18,6 @@ Partial Public Class FMatanzaPorcino
     Inherits Form
 
 #Region "Declarar variables constantes"
-    Dim _TablaMat$
     Dim _TipoMat$
 
     Public WithEvents TPartida As TextBox

@@ -14,10 +14,6 @@ Partial Public Class XF_AlbVCasacion
     Inherits DevExpress.XtraEditors.XtraForm
 
     Dim _errorCargando As Boolean = False
-    Enum TiposCasacion
-        SGI
-        STR
-    End Enum
     '<dev_Extensiones.fin1>
 
 #Region "Inicializar"

@@ -37,24 +37,13 @@ Partial Public Class XF_AlbVCasacion
     ''' </summary>
     Friend WithEvents ChVerConformados As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents BEditarAlbaran As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents ChSoloEnvasesEdi As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents ChIncluirEnvases As DevExpress.XtraEditors.CheckEdit
 
     ''' <summary>
     ''' Each grid on the screen has its own manager field, so adding a grid means adding a matching
     ''' field here.
     ''' </summary>
     Private _gridCabCasadosTemp As XtraGridManager
-    Private _gridCabPteCasar As XtraGridManager
-    Private _gridLinPteCasar As XtraGridManager
-    Private _gridCabEdi As XtraGridManager
-    Private _gridLinEdi As XtraGridManager
-    Private _gridCasacion As XtraGridManager
     Private _formCargado As Boolean
-    Private _planta As CalriRia.__Core.__SGI.Plantas
-    Private _gridCabEdiCasados As XtraGridManager
-    Private _gridCabSgiCasados As XtraGridManager
-    Private _casarSGI As Boolean
     Private _tipoCasacion As TiposCasacion
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.
