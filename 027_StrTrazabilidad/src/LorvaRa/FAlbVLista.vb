@@ -48,7 +48,7 @@ Partial Public Class FAlbVLista
             _Sesion.Db.EjecutarSql("UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVCab & " SET ANULADO_POR=NULL WHERE ANULADO_POR=" & _Sesion.Db.SQL.PonComillas(UsuarioAgrup), False)
 
             Dim RegimenIva As String = ""
-            Pds = LorvaRa.StrT.Datos.Grid.Seleccion(_StrGrid)
+            Pds = StrTrazabilidad.StrT.Datos.Grid.Seleccion(_StrGrid)
             For Each Pd As String In Pds
                 If Pd <> "" Then
                     ' Each selected note is tagged with UsuarioAgrup. The summing query and the

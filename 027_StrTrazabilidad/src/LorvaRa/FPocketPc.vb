@@ -777,7 +777,7 @@ Public Class FPocketPc
     End Sub
 
     Private Sub BTarifas_Click_1(sender As Object, e As EventArgs) Handles BTarifas.Click
-        LorvaRa.StrT.Datos.Tarifas.Seleccionar(TTarifas, True, "", "Seleccione tarifa", "V")
+        StrTrazabilidad.StrT.Datos.Tarifas.Seleccionar(TTarifas, True, "", "Seleccione tarifa", "V")
     End Sub
 
 #End Region

@@ -368,11 +368,11 @@ Public Class FUsuarios
             Me._StrGridPuestos = New DorraLor.XtraGridManager(Me.GridListaPuestos, _ST.Core.dbComunes, "StrT_Puestos", "", "")
             Me._StrGridPuntosRed = New DorraLor.XtraGridManager(Me.GridListaPuntosRed, _ST.Core.dbComunes, "StrT_PuntosRed", "", "")
 
-            LorvaRa.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridUsuarios, True, True, True, False)
-            LorvaRa.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridPerfiles, True, True, True, False)
-            LorvaRa.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridAccesos, True, True, True, False)
-            LorvaRa.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridPuestos, True, True, True, False)
-            LorvaRa.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridPuntosRed, True, True, True, False)
+            StrTrazabilidad.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridUsuarios, True, True, True, False)
+            StrTrazabilidad.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridPerfiles, True, True, True, False)
+            StrTrazabilidad.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridAccesos, True, True, True, False)
+            StrTrazabilidad.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridPuestos, True, True, True, False)
+            StrTrazabilidad.StrT.Utilidades.Grid.PrepararParaLista(Me._StrGridPuntosRed, True, True, True, False)
 
             ' The first fill also sets which toolbar buttons are visible for the initial tab.
             RellenaLv()

@@ -17,7 +17,7 @@ Module ModGlobal
   Public _GrabarLog As Boolean = False
 
   Public _ST As __LorvaRa
-  Public _Sesion As LorvaRa.StrT.Sesion
+  Public _Sesion As StrTrazabilidad.StrT.Sesion
 
   Public Gl_FinalizarAlCerrar As Boolean
 

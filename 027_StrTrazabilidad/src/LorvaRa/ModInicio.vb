@@ -191,27 +191,27 @@ Module ModInicio
                                     End
 
                                 Case "ESCANDALLO"
-                                    LorvaRa.StrT.Datos.Produccion.PantallaEscandallos(Nothing, "")
+                                    StrTrazabilidad.StrT.Datos.Produccion.PantallaEscandallos(Nothing, "")
                                     End
 
                                 Case "ROL:RC"
-                                    LorvaRa.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Recepcion, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Recepcion, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
                                     End
 
                                 Case "ROL:AL"
-                                    LorvaRa.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Almacen, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Almacen, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
                                     End
 
                                 Case "ROL:MP"
-                                    LorvaRa.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Transformado, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Transformado, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
                                     End
 
                                 Case "ROL:PT"
-                                    LorvaRa.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Producido, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Producido, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
                                     End
 
                                 Case "ROL:EX"
-                                    LorvaRa.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Vendido, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Vendido, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
                                     End
 
                                 Case "CYE"
@@ -247,54 +247,54 @@ Module ModInicio
                                     End
 
                                 Case "DEVOLUCION"
-                                    LorvaRa.StrT.Operaciones.PantallaDevoluciones()
+                                    StrTrazabilidad.StrT.Operaciones.PantallaDevoluciones()
                                     End
 
                                 Case "PARTES"
-                                    LorvaRa.StrT.Doc.Partes.MostrarPantallaLista(Nothing, "D")
+                                    StrTrazabilidad.StrT.Doc.Partes.MostrarPantallaLista(Nothing, "D")
                                     End
 
                                 Case "INFO:GANADEROS"
-                                    LorvaRa.StrT.Doc.MatV.PantallaInfoGanaderos()
+                                    StrTrazabilidad.StrT.Doc.MatV.PantallaInfoGanaderos()
                                     End
 
                                 Case "DEPO:DOCS"
-                                    LorvaRa.StrT.Doc.Depo.PantallaLista(Nothing)
+                                    StrTrazabilidad.StrT.Doc.Depo.PantallaLista(Nothing)
                                     End
 
                                 Case "DEPO:MOV"
-                                    LorvaRa.StrT.Doc.Depo.PantallaMovimientos("", "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Depo.PantallaMovimientos("", "", "", "")
                                     End
 
                                 Case "DEPO:SALDOS"
-                                    LorvaRa.StrT.Doc.Depo.PantallaSaldos(Nothing)
+                                    StrTrazabilidad.StrT.Doc.Depo.PantallaSaldos(Nothing)
                                     End
 
                                 Case "DEPO:ELEMENTOS"
-                                    LorvaRa.StrT.Doc.Depo.PantallaElementos(Nothing, "", "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Depo.PantallaElementos(Nothing, "", "", "", "")
                                     End
 
                                 Case "DEPO:MOV_CLIENTE"
-                                    LorvaRa.StrT.Doc.Depo.PantallaMovimientosCliente(Nothing, "", "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Depo.PantallaMovimientosCliente(Nothing, "", "", "", "")
                                     End
 
                                 Case "PT_EAN13"
-                                    LorvaRa.StrT.Operaciones.PantallaGenerarProductoTerminadoDesdeEan13()
+                                    StrTrazabilidad.StrT.Operaciones.PantallaGenerarProductoTerminadoDesdeEan13()
                                     End
 
                                 Case "PT:ASIGNA_PESO"
-                                    LorvaRa.StrT.Operaciones.PantallaAsignarPeso()
+                                    StrTrazabilidad.StrT.Operaciones.PantallaAsignarPeso()
                                     End
 
                                 Case "ACERCA_DE"
-                                    LorvaRa.StrT.Info.PantallaAcercaDe()
+                                    StrTrazabilidad.StrT.Info.PantallaAcercaDe()
                                     End
 
                                 Case "ARTICULOS"
-                                    LorvaRa.StrT.Datos.Articulos.PantallaLista(Nothing, True)
+                                    StrTrazabilidad.StrT.Datos.Articulos.PantallaLista(Nothing, True)
 
                                 Case "ALMACEN"
-                                    LorvaRa.StrT.Datos.Almacen.PantallaLista(Nothing, "")
+                                    StrTrazabilidad.StrT.Datos.Almacen.PantallaLista(Nothing, "")
                                     End
 
                                 Case "ALMACEN:IMPORTAR_SGI"
@@ -302,7 +302,7 @@ Module ModInicio
                                     End
 
                                 Case "TERCEROS"
-                                    LorvaRa.StrT.Datos.Terceros.PantallaLista(Nothing, "", True)
+                                    StrTrazabilidad.StrT.Datos.Terceros.PantallaLista(Nothing, "", True)
                                     End
 
                                 Case "TIPOS_TERCEROS"
@@ -310,14 +310,14 @@ Module ModInicio
                                     End
 
                                 Case "ETIQUETAS"
-                                    LorvaRa.StrT.Etiquetas.PantallaLista(Nothing)
+                                    StrTrazabilidad.StrT.Etiquetas.PantallaLista(Nothing)
 
                                 Case "ETIQUETAS:AGENTE"
-                                    LorvaRa.StrT.Etiquetas.PantallaAgenteImpresion()
+                                    StrTrazabilidad.StrT.Etiquetas.PantallaAgenteImpresion()
                                     End
 
                                 Case "DESPIECES"
-                                    LorvaRa.StrT.Datos.Articulos.Despieces.PantallaDefinir(Nothing, True)
+                                    StrTrazabilidad.StrT.Datos.Articulos.Despieces.PantallaDefinir(Nothing, True)
                                     End
 
                                 Case "TEMPORIZADOR"
@@ -328,7 +328,7 @@ Module ModInicio
                                     IniciarPocketPc(Nothing, True)
 
                                 Case "TPV"
-                                    LorvaRa.StrT.Doc.TPV.Iniciar()
+                                    StrTrazabilidad.StrT.Doc.TPV.Iniciar()
                                     End
 
                                 Case "TPV_CAJAS"
@@ -336,19 +336,19 @@ Module ModInicio
                                     End
 
                                 Case "PEDC:NUEVO"
-                                    LorvaRa.StrT.Doc.PedC.PantallaNuevo()
+                                    StrTrazabilidad.StrT.Doc.PedC.PantallaNuevo()
                                     End
 
                                 Case "PEDC:LISTA"
-                                    LorvaRa.StrT.Doc.PedC.PantallaLista(Nothing, "")
+                                    StrTrazabilidad.StrT.Doc.PedC.PantallaLista(Nothing, "")
                                     End
 
                                 Case "ALBC:NUEVO"
-                                    LorvaRa.StrT.Doc.AlbC.PantallaNuevo("")
+                                    StrTrazabilidad.StrT.Doc.AlbC.PantallaNuevo("")
                                     End
 
                                 Case "ALBC:LISTA"
-                                    LorvaRa.StrT.Doc.AlbC.PantallaLista(Nothing, "A", "")
+                                    StrTrazabilidad.StrT.Doc.AlbC.PantallaLista(Nothing, "A", "")
                                     End
 
                                 Case "TAREAS"
@@ -360,20 +360,20 @@ Module ModInicio
                                     Gl_FinalizarAlCerrar = True
 
                                 Case "PROCESOS"
-                                    LorvaRa.StrT.Operaciones.kk_Procesos.Iniciar(Nothing, True)
+                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.Iniciar(Nothing, True)
 
                                 Case "PROCESOS:ENTRADA"
-                                    LorvaRa.StrT.Operaciones.kk_Procesos.IniciarEntrada("", True)
+                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.IniciarEntrada("", True)
 
                                 Case "PROCESOS:SALIDA"
-                                    LorvaRa.StrT.Operaciones.kk_Procesos.IniciarSalida("", True)
+                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.IniciarSalida("", True)
 
                                 Case "RECEPCION"
-                                    LorvaRa.StrT.Operaciones.Recepcion()
+                                    StrTrazabilidad.StrT.Operaciones.Recepcion()
                                     End
 
                                 Case "RECEPCION:DESGLOSE"
-                                    LorvaRa.StrT.Operaciones.DesgloseRecepcion()
+                                    StrTrazabilidad.StrT.Operaciones.DesgloseRecepcion()
                                     End
 
                                 Case "PARTIDAS"
@@ -390,79 +390,79 @@ Module ModInicio
                                     End
 
                                 Case "TRANSFORMACION:PIEZAS"
-                                    LorvaRa.StrT.Datos.Produccion.PantallaPiezas("", "", "")
+                                    StrTrazabilidad.StrT.Datos.Produccion.PantallaPiezas("", "", "")
                                     End
 
                                 Case "TRANSFORMACION:PT"
-                                    LorvaRa.StrT.Operaciones.Produccion.Iniciar("", "", "", "", "", Nothing, "", "", False, "")
+                                    StrTrazabilidad.StrT.Operaciones.Produccion.Iniciar("", "", "", "", "", Nothing, "", "", False, "")
                                     End
 
                                 Case "TRANSFORMACION:ID_DESPIECE_ECM"
-                                    LorvaRa.StrT.Operaciones.Produccion.Iniciar("", "", "", "", "", Nothing, "", "", True, "")
+                                    StrTrazabilidad.StrT.Operaciones.Produccion.Iniciar("", "", "", "", "", Nothing, "", "", True, "")
                                     End
 
                                 Case "TRANSFORMACION:AGRUPACION"
-                                    LorvaRa.StrT.Operaciones.AgruparEnCajas()
+                                    StrTrazabilidad.StrT.Operaciones.AgruparEnCajas()
                                     End
 
                                 Case "TRANSFORMACION:REAGRUPACION"
-                                    LorvaRa.StrT.Operaciones.Reagrupaciones.Iniciar()
+                                    StrTrazabilidad.StrT.Operaciones.Reagrupaciones.Iniciar()
                                     End
 
                                 Case "TRANSFORMACION:DIVIDIR"
-                                    LorvaRa.StrT.Operaciones.DividirElementos("", False)
+                                    StrTrazabilidad.StrT.Operaciones.DividirElementos("", False)
                                     End
 
                                 Case "LISTA_ELEMENTOS", "ELEMENTOS:LISTA"
-                                    LorvaRa.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Todos, "", True, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Todos, "", True, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
 
                                 Case "ELEMENTOS:BORRAR"
                                     _ST.Core.Empresa.ProduccionElementos.WinPantallaBorrarElementos()
                                     End
 
                                 Case "FRAV:NUEVA"
-                                    LorvaRa.StrT.Doc.Fra.PantallaNueva(False, "", "", Nothing)
+                                    StrTrazabilidad.StrT.Doc.Fra.PantallaNueva(False, "", "", Nothing)
                                     End
 
                                 Case "FRAV:LISTA"
-                                    LorvaRa.StrT.Doc.Fra.PantallaLista(False, Nothing, True, "", "")
+                                    StrTrazabilidad.StrT.Doc.Fra.PantallaLista(False, Nothing, True, "", "")
 
                                 Case "FRAC:NUEVA"
-                                    LorvaRa.StrT.Doc.Fra.PantallaNueva(True, "", "", Nothing)
+                                    StrTrazabilidad.StrT.Doc.Fra.PantallaNueva(True, "", "", Nothing)
                                     End
 
                                 Case "FRAC:LISTA"
-                                    LorvaRa.StrT.Doc.Fra.PantallaLista(True, Nothing, True, "", "")
+                                    StrTrazabilidad.StrT.Doc.Fra.PantallaLista(True, Nothing, True, "", "")
 
                                 Case "TRANSFORMACION:ENTRADA:CUARTOS"
-                                    LorvaRa.StrT.Operaciones.EntradaTransformacion.IniciarCanales(Nothing)
+                                    StrTrazabilidad.StrT.Operaciones.EntradaTransformacion.IniciarCanales(Nothing)
                                     End
 
                                 Case "TRANSFORMACION:ENTRADA"
-                                    LorvaRa.StrT.Operaciones.EntradaTransformacion.Iniciar(0, False, Minimizado, Nothing, "")
+                                    StrTrazabilidad.StrT.Operaciones.EntradaTransformacion.Iniciar(0, False, Minimizado, Nothing, "")
                                     End
 
                                 Case "TRANSFORMACION:ENTRADA:PALETS"
-                                    LorvaRa.StrT.Operaciones.EntradaTransformacion.PantallaEntradaTransformacionPalets()
+                                    StrTrazabilidad.StrT.Operaciones.EntradaTransformacion.PantallaEntradaTransformacionPalets()
                                     End
 
                                 Case "PEDV:ARTICULOS"
-                                    LorvaRa.StrT.Doc.PedV.PantallaArticulosAPreparar(Nothing)
+                                    StrTrazabilidad.StrT.Doc.PedV.PantallaArticulosAPreparar(Nothing)
                                     End
 
                                 Case "PEDV:LISTA"
-                                    LorvaRa.StrT.Doc.PedV.PantallaLista(Nothing, "")
+                                    StrTrazabilidad.StrT.Doc.PedV.PantallaLista(Nothing, "")
                                     End
 
                                 Case "ALBV:LISTA"
-                                    LorvaRa.StrT.Doc.AlbV.MostrarLista(True, Nothing, "", "", "", "")
+                                    StrTrazabilidad.StrT.Doc.AlbV.MostrarLista(True, Nothing, "", "", "", "")
                                     End
 
                                 Case "ALBV:AGRUPAR"
-                                    LorvaRa.StrT.Doc.AlbV.MostrarPantallaAgruparAlbV(Nothing, True)
+                                    StrTrazabilidad.StrT.Doc.AlbV.MostrarPantallaAgruparAlbV(Nothing, True)
 
                                 Case "ALBV:COMPARATIVOS"
-                                    LorvaRa.StrT.Doc.AlbV.PantallaComparativos(Nothing)
+                                    StrTrazabilidad.StrT.Doc.AlbV.PantallaComparativos(Nothing)
                                     End
 
                                 Case "MATANZA:PORCINO"
@@ -494,23 +494,23 @@ Module ModInicio
                                     End
 
                                 Case "MATANZA:VACUNO:CROTALES"
-                                    LorvaRa.StrT.Doc.MatV.Operaciones.PantallaRegistroOrden()
+                                    StrTrazabilidad.StrT.Doc.MatV.Operaciones.PantallaRegistroOrden()
                                     End
 
                                 Case "MATANZA:VACUNO:CLASIFICACION"
-                                    LorvaRa.StrT.Doc.MatV.Clasificacion.PantallaClasificacion(Nothing)
+                                    StrTrazabilidad.StrT.Doc.MatV.Clasificacion.PantallaClasificacion(Nothing)
                                     End
 
                                 ' The process ends whatever the import returns.
                                 Case "PEDV:EDI"
-                                    If LorvaRa.StrT.Doc.Edi.ImportarPedidosEdi(True) Then
+                                    If StrTrazabilidad.StrT.Doc.Edi.ImportarPedidosEdi(True) Then
                                     Else
                                     End If
                                     End
 
                                 ' The process ends whatever the import returns.
                                 Case "ALBV:EDI"
-                                    If LorvaRa.StrT.Doc.Edi.ImportarConfirmacionRecepcionEdi(Nothing) Then
+                                    If StrTrazabilidad.StrT.Doc.Edi.ImportarConfirmacionRecepcionEdi(Nothing) Then
                                     Else
                                     End If
                                     End
@@ -537,7 +537,7 @@ Module ModInicio
                                             ' nn counts exported orders and ww counts failed ones.
                                             ' Per-order messages are collected in Lista for the
                                             ' log and mail.
-                                            If LorvaRa.StrT.Doc.PedV.ExportarSgiRoss(CodPedV, Lista) Then nn += 1 Else ww += 1
+                                            If StrTrazabilidad.StrT.Doc.PedV.ExportarSgiRoss(CodPedV, Lista) Then nn += 1 Else ww += 1
                                         Next
                                         ' With no matching orders, neither the log nor the mail is
                                         ' produced.
@@ -546,17 +546,17 @@ Module ModInicio
                                             ' configuration parameter.
                                             Dim ArchEnvio = _ST.Core.ParametroConfiguracion("PedVArchivoLogSGI")
                                             Lista.Grabar(ArchEnvio, 0)
-                                            LorvaRa.StrT.Utilidades.EnviarEmail("Pedidos a SGI/ROSS:", "SgiPedVMailPara", nn, ww, Lista, False)
+                                            StrTrazabilidad.StrT.Utilidades.EnviarEmail("Pedidos a SGI/ROSS:", "SgiPedVMailPara", nn, ww, Lista, False)
                                         End If
                                     End If
                                     End
 
                                 Case "EXPEDICION"
-                                    LorvaRa.StrT.Doc.AlbV.Expediciones.PantallaLista(Nothing)
+                                    StrTrazabilidad.StrT.Doc.AlbV.Expediciones.PantallaLista(Nothing)
                                     End
 
                                 Case "EXPEDICION:PESAJE"
-                                    LorvaRa.StrT.Datos.Produccion.ExpedicionPesaje("", False, "", "")
+                                    StrTrazabilidad.StrT.Datos.Produccion.ExpedicionPesaje("", False, "", "")
                                     End
 
                                 Case "EXPEDICION:LECTOR"
@@ -572,11 +572,11 @@ Module ModInicio
                                     End
 
                                 Case "AUMENTAR_PESADAS"
-                                    LorvaRa.StrT.Operaciones.PantallaAumentarPesada()
+                                    StrTrazabilidad.StrT.Operaciones.PantallaAumentarPesada()
                                     End
 
                                 Case "BIZERBA:IMPORTAR"
-                                    LorvaRa.StrT.Utilidades.Bizerba.MostrarPantallaImportarRegistros(True)
+                                    StrTrazabilidad.StrT.Utilidades.Bizerba.MostrarPantallaImportarRegistros(True)
                                     End
 
                                 Case "RECEPCIONES:AUXILIARES"
@@ -642,28 +642,28 @@ Module ModInicio
                                         NombreTipo = Opc1
                                     End If
                                 End If
-                                LorvaRa.StrT.Datos.Tarifas.PantallaLista(Nothing, CodTipo, NombreTipo)
+                                StrTrazabilidad.StrT.Datos.Tarifas.PantallaLista(Nothing, CodTipo, NombreTipo)
                                 End
                             End If
 
                             If InStr(Opc1, "DEPO:ELEMENTOS:") > 0 Then
                                 Dim Opc2 = Opc1
                                 Dim Param1 As String = SL.Datos.VCad(Opc2, ":")
-                                LorvaRa.StrT.Doc.Depo.PantallaElementos(Nothing, "", Opc2, "", "")
+                                StrTrazabilidad.StrT.Doc.Depo.PantallaElementos(Nothing, "", Opc2, "", "")
                                 End
                             End If
 
                             If InStr(Opc1, "ALBC_CALIDAD:") > 0 Then
                                 Dim Opc2 = Opc1
                                 Dim Param As String = SL.Datos.VCad(Opc2, ":")
-                                LorvaRa.StrT.Datos.FichasCalidad.MostrarPantallaCalidadAlbC(Opc2)
+                                StrTrazabilidad.StrT.Datos.FichasCalidad.MostrarPantallaCalidadAlbC(Opc2)
                                 End
                             End If
 
                             If InStr(Opc1, "ESCANEAR_ETI_PROVE:") > 0 Then
                                 Dim Opc2 = Opc1
                                 Dim Param As String = SL.Datos.VCad(Opc2, ":")
-                                LorvaRa.StrT.Doc.AlbC.PantallaEscanearCodigoProveedor(Opc2)
+                                StrTrazabilidad.StrT.Doc.AlbC.PantallaEscanearCodigoProveedor(Opc2)
                                 End
                             End If
 
@@ -673,19 +673,19 @@ Module ModInicio
                             ' FRAC:EDITAR:, FRAV:EDITAR: and ALBV:EDITAR:.
                             If InStr(Opc1, "ALBC:EDITAR:") > 0 Then
                                 Dim CodPedido = Opc1.Substring(12)
-                                LorvaRa.StrT.Doc.AlbC.PantallaEditar(CodPedido, False, "", False)
+                                StrTrazabilidad.StrT.Doc.AlbC.PantallaEditar(CodPedido, False, "", False)
                                 End
                             End If
 
                             If InStr(Opc1, "FRAC:EDITAR:") > 0 Then
                                 Dim CodFra = Opc1.Substring(12)
-                                LorvaRa.StrT.Doc.Fra.PantallaEditar(Nothing, True, CodFra)
+                                StrTrazabilidad.StrT.Doc.Fra.PantallaEditar(Nothing, True, CodFra)
                                 End
                             End If
 
                             If InStr(Opc1, "FRAV:EDITAR:") > 0 Then
                                 Dim CodFra = Opc1.Substring(12)
-                                LorvaRa.StrT.Doc.Fra.PantallaEditar(Nothing, False, CodFra)
+                                StrTrazabilidad.StrT.Doc.Fra.PantallaEditar(Nothing, False, CodFra)
                                 End
                             End If
 
@@ -705,7 +705,7 @@ Module ModInicio
                                 For Each Arch1 In SL.Sistema.Archivo.ListaArchivos(NombreArchivoXml, False)
                                     If Arch1 = "" Then Continue For
                                     Dim NombreXml As String = Arch1
-                                    If LorvaRa.StrT.Doc.ImportarArchivoXml(NombreXml, "") Then ImpOk += 1 Else ImpMal += 1
+                                    If StrTrazabilidad.StrT.Doc.ImportarArchivoXml(NombreXml, "") Then ImpOk += 1 Else ImpMal += 1
                                 Next
                                 End
                             End If
@@ -729,7 +729,7 @@ Module ModInicio
                                 ' the Integer range makes CInt throw OverflowException, which goes
                                 ' to the catch below and ends the process.
                                 If IsNumeric(LineaP) Then AgrupEntradaTransf = CInt(LineaP)
-                                LorvaRa.StrT.Operaciones.EntradaTransformacion.Iniciar(0, AgrupEntradaTransf, Minimizado, Nothing, "")
+                                StrTrazabilidad.StrT.Operaciones.EntradaTransformacion.Iniciar(0, AgrupEntradaTransf, Minimizado, Nothing, "")
                                 End
                             End If
 
@@ -741,7 +741,7 @@ Module ModInicio
                                 Dim Opc2 = Opc1
                                 SL.Datos.VCad(Opc2, ":")
                                 If Opc2 <> "" Then
-                                    LorvaRa.StrT.Datos.Terceros.PantallaEditar(Opc2)
+                                    StrTrazabilidad.StrT.Datos.Terceros.PantallaEditar(Opc2)
                                     End
                                 End If
 
@@ -769,35 +769,35 @@ Module ModInicio
 
                                 ElseIf Opc1.Substring(0, 16) = "LISTA_ELEMENTOS:" Then
                                     Opc1 = Opc1.Substring(16)
-                                    LorvaRa.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Todos, Opc1, True, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
+                                    StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, FElementosLista.tiposRegistros.Todos, Opc1, True, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
 
                                 ElseIf Opc1.StartsWith("PROCESOS:ENTRADA:", StringComparison.Ordinal) Then
                                     Opc1 = Opc1.Substring(17)
                                     Dim CodProcesoT As String = Opc1
-                                    LorvaRa.StrT.Operaciones.kk_Procesos.IniciarEntrada(CodProcesoT, True)
+                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.IniciarEntrada(CodProcesoT, True)
 
                                 ElseIf Opc1.Substring(0, 16) = "PROCESOS:SALIDA:" Then
                                     Opc1 = Opc1.Substring(16)
                                     Dim CodProcesoT As String = Opc1
-                                    LorvaRa.StrT.Operaciones.kk_Procesos.IniciarSalida(CodProcesoT, True)
+                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.IniciarSalida(CodProcesoT, True)
 
                                 ElseIf Opc1.StartsWith("ARTICULOS:EDITAR:", StringComparison.Ordinal) Then
                                     Opc1 = Opc1.Substring(17)
-                                    LorvaRa.StrT.Datos.Articulos.PantallaEditar(Opc1, Nothing, True)
+                                    StrTrazabilidad.StrT.Datos.Articulos.PantallaEditar(Opc1, Nothing, True)
 
                                 ElseIf Opc1.StartsWith("ALBV:PorArticulos:", StringComparison.Ordinal) Then
                                     Opc1 = Opc1.Substring(18)
                                     Dim Articulo As String = Opc1
-                                    LorvaRa.StrT.Doc.AlbV.InformePorArticulos(Articulo, Nothing, True, "", "")
+                                    StrTrazabilidad.StrT.Doc.AlbV.InformePorArticulos(Articulo, Nothing, True, "", "")
 
                                 ElseIf Opc1.StartsWith("ALBV:INFORMES:ARTICULOS:", StringComparison.Ordinal) Then
                                     Opc1 = Opc1.Substring(24)
-                                    LorvaRa.StrT.Doc.AlbV.Lista.PorArticulos(Opc1, "_EUR", "", "")
+                                    StrTrazabilidad.StrT.Doc.AlbV.Lista.PorArticulos(Opc1, "_EUR", "", "")
                                     End
 
                                 ElseIf Opc1.StartsWith("ALBV:PALETS:GENERAR:", StringComparison.Ordinal) Then
                                     Opc1 = Opc1.Substring(20)
-                                    LorvaRa.StrT.Doc.AlbV.Palets.MostrarPantallaGenerarPalets(Opc1, True)
+                                    StrTrazabilidad.StrT.Doc.AlbV.Palets.MostrarPantallaGenerarPalets(Opc1, True)
 
                                 End If
                             End If

@@ -1,5 +1,5 @@
 Imports LorvaRa.DalriNex
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Doc
 
     Partial Friend Class MatV

@@ -1,6 +1,6 @@
 Imports StrExtensiones
 
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Doc
     Partial Friend Class Fra
         Partial Public Class Contabilidad

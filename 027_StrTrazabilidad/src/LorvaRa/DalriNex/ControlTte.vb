@@ -1,6 +1,6 @@
 Imports SW
 
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Doc
     Partial Friend Class AlbV
         Partial Friend Class ControlTte

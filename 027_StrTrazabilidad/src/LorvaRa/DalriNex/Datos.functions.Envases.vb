@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports LorvaRa.DalriNex
 Imports StrExtensiones
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Datos
     Partial Public Class Envases
         Public Shared Function Devoluciones() As Boolean

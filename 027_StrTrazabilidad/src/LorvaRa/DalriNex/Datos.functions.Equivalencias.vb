@@ -1,4 +1,4 @@
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Datos
     Public Class Equivalencias
         ''' <summary>

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 Imports DevExpress.XtraEditors
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Datos
     Public Class EstructurasCodigosBarras
         Public Shared Function PantallaNuevo() As Boolean

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Datos
     Public Class FichasCalidad
         ''' <summary>

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Datos
     Partial Public Class FormasPago
 

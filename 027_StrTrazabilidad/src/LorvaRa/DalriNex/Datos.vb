@@ -9,7 +9,7 @@ Imports CalriRia
 Imports LorvaRa.DalriNex
 Imports SW
 
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Datos
 
 #Region "Observaciones de albarán o pedido"
@@ -627,16 +627,6 @@ Partial Public Class Datos
         End Function
 
 #End Region
-
-    End Class
-
-#End Region
-
-#Region "Definiciones de artículos"
-
-    Partial Public Class Articulos
-
-        Public Shared z_DT_Articulos As DataTable
 
     End Class
 

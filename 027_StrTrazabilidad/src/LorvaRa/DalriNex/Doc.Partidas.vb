@@ -4,7 +4,7 @@ Imports SW.Util
 Imports LorvaRa.DalriNex.Doc
 Imports NorsaNia.StrMaestro.Datos
 
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 
     Partial Public Class Doc
         Partial Friend Class MatV

@@ -1,6 +1,6 @@
 Option Strict Off
 
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
     Public Class Etiquetas
         ''' <summary>
         ''' Fills the combo with the label type names in this fixed order. Returns False, without

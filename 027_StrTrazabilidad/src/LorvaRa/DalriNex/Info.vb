@@ -1,6 +1,6 @@
 Option Strict Off
 
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
     Public Class Info
         ''' <summary>
         ''' The about box still opens when no session exists, and then gets no core.

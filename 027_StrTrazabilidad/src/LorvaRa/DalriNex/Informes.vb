@@ -1,6 +1,6 @@
 Option Strict Off
 
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 
     Public Class Informes
 

@@ -1,6 +1,6 @@
 Imports SW
 Imports SL
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Doc
 
     Partial Friend Class MatV

@@ -2,7 +2,7 @@ Imports SW
 Imports LorvaRa.DalriNex
 Imports StrExtensiones
 
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Doc
     Partial Friend Class AlbV
         Partial Friend Class Lista

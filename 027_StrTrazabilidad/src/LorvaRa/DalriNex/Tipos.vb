@@ -1,6 +1,6 @@
 Imports LorvaRa.DalriNex
 Imports StrExtensiones
-Namespace LorvaRa.DalriNex
+Namespace StrTrazabilidad.StrT
 Partial Public Class Doc
 
     Partial Friend Class MatV

@@ -9,7 +9,7 @@ Imports LorvaRa.StrT.DocEventos
 Imports LorvaRa.StrT.DocRef
 Imports LorvaRa.StrT.DocTipos
 
-Namespace LorvaRa.StrT
+Namespace StrTrazabilidad.StrT
 #Region "Doc"
 Partial Public Class Doc
 

@@ -4,7 +4,7 @@ Imports StrExtensiones
 Imports SL
 
 
-Namespace LorvaRa.StrT
+Namespace StrTrazabilidad.StrT
 Partial Public Class Doc
 
     Partial Friend Class Edi

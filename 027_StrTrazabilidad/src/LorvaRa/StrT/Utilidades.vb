@@ -1,7 +1,7 @@
 Imports SW.Util
 Imports CalriRia
 Imports StrExtensiones
-Namespace LorvaRa.StrT
+Namespace StrTrazabilidad.StrT
 Friend Class Utilidades
 
     Public Shared Function WinPantallaEventos(Optional ByVal Tipo As String = "", Optional ByVal FormPadre As Windows.Forms.Form = Nothing) As Windows.Forms.Form
