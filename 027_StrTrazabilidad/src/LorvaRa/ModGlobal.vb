@@ -1,4 +1,4 @@
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Module ModGlobal
   '==================================================================================
   '  M o d u l e   G l o b a l 
@@ -16,7 +16,7 @@ Module ModGlobal
   '----------------------------------------------------------------------------------  
   Public _GrabarLog As Boolean = False
 
-  Public _ST As __LorvaRa
+  Public _ST As __StrTrazabilidad
   Public _Sesion As StrTrazabilidad.StrT.Sesion
 
   Public Gl_FinalizarAlCerrar As Boolean

@@ -20,7 +20,7 @@ Module ModInicio
             End Select
         Next
 
-        _ST = New __LorvaRa(Not Autenticar)
+        _ST = New __StrTrazabilidad(Not Autenticar)
 
         ' OrElse stops Autenticado from being read when Auth is Nothing. A failed or missing
         ' authentication shows a message and stops the process before any form opens.
@@ -466,31 +466,31 @@ Module ModInicio
                                     End
 
                                 Case "MATANZA:PORCINO"
-                                    LorvaRa.ClMatanzaPorcino.MostrarLista(Nothing, "")
+                                    StrTrazabilidad.ClMatanzaPorcino.MostrarLista(Nothing, "")
                                     End
 
                                 Case "MATANZA:PORCINO:CLASIFICACION"
-                                    LorvaRa.ClMatanzaPorcino.MostrarPantallaClasificacion()
+                                    StrTrazabilidad.ClMatanzaPorcino.MostrarPantallaClasificacion()
                                     End
 
                                 Case "MATANZA:PORCINO:RESUMEN"
-                                    LorvaRa.ClMatanzaPorcino.MostrarResumen(Nothing)
+                                    StrTrazabilidad.ClMatanzaPorcino.MostrarResumen(Nothing)
                                     End
 
                                 Case "MATANZA:PORCINO:PLANIFICACION"
-                                    LorvaRa.ClMatanzaPorcino.MostrarPantallaPlanificacion(Nothing)
+                                    StrTrazabilidad.ClMatanzaPorcino.MostrarPantallaPlanificacion(Nothing)
                                     End
 
                                 Case "MATANZA:PORCINO:PARTIDAS"
-                                    LorvaRa.ClMatanzaPorcino.PantallaPartidas(Nothing)
+                                    StrTrazabilidad.ClMatanzaPorcino.PantallaPartidas(Nothing)
                                     End
 
                                 Case "MATANZA:PORCINO:PRECIOS_PRIMERA"
-                                    LorvaRa.ClMatanzaPorcino.Liquidaciones.PantallaPreciosPrimera(Nothing)
+                                    StrTrazabilidad.ClMatanzaPorcino.Liquidaciones.PantallaPreciosPrimera(Nothing)
                                     End
 
                                 Case "MATANZA:PORCINO:LIQUIDACIONES"
-                                    LorvaRa.ClMatanzaPorcino.Liquidaciones.PantallaLista(Nothing)
+                                    StrTrazabilidad.ClMatanzaPorcino.Liquidaciones.PantallaLista(Nothing)
                                     End
 
                                 Case "MATANZA:VACUNO:CROTALES"
