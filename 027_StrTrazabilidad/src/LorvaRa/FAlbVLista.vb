@@ -4,7 +4,7 @@ Imports DevExpress.Data
 Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
-Imports LorvaRa.StrT
+Imports StrTrazabilidad.StrT
 Imports CalriRia.__Core
 Imports StrExtensiones
 

@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.Web.Services
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraGrid.Columns
-Imports LorvaRa.StrT
+Imports StrTrazabilidad.StrT
 Imports SW
 Imports StrSquare
 Imports StrExtensiones
