@@ -3,7 +3,7 @@ Imports SL.Datos
 Imports StrExtensiones.Extensiones
 Imports System.Data.SqlClient
 Imports LorvaRa.StrCoreWin
-Imports LorvaRa.WS_STR
+Imports StrTrazabilidad.WS_STR
 
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.BandedGrid
