@@ -1314,7 +1314,7 @@ Partial Class FMain
         '
         'AyudaPrincipalMenuItem
         '
-        Me.AyudaPrincipalMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AyudaMenuItem, Me.GestionCambiosMenuItem, Me.ToolStripSeparator54, Me.TSM_CapturarPantalla, Me.ToolStripSeparator63, Me.PaginaWebStr, Me.CambiosVersionMenuItem, Me.DescargasMenuItem, Me.ToolStripSeparator67, Me.LinksMenuItem, Me.ToolStripSeparator55, Me.AcercaDeLorvaRaToolStripMenuItem})
+        Me.AyudaPrincipalMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AyudaMenuItem, Me.GestionCambiosMenuItem, Me.ToolStripSeparator54, Me.TSM_CapturarPantalla, Me.ToolStripSeparator63, Me.PaginaWebStr, Me.CambiosVersionMenuItem, Me.DescargasMenuItem, Me.ToolStripSeparator67, Me.LinksMenuItem, Me.ToolStripSeparator55, Me.AcercaDeStrTrazabilidadToolStripMenuItem})
         Me.AyudaPrincipalMenuItem.MergeIndex = 100
         Me.AyudaPrincipalMenuItem.Name = "AyudaPrincipalMenuItem"
         Me.AyudaPrincipalMenuItem.Size = New System.Drawing.Size(24, 20)
@@ -1384,9 +1384,9 @@ Partial Class FMain
         '
         'AcercaDeLorvaRaToolStripMenuItem
         '
-        Me.AcercaDeLorvaRaToolStripMenuItem.Name = "AcercaDeLorvaRaToolStripMenuItem"
-        Me.AcercaDeLorvaRaToolStripMenuItem.Size = New System.Drawing.Size(205, 22)
-        Me.AcercaDeLorvaRaToolStripMenuItem.Text = "Acerca de LorvaRa"
+        Me.AcercaDeStrTrazabilidadToolStripMenuItem.Name = "AcercaDeLorvaRaToolStripMenuItem"
+        Me.AcercaDeStrTrazabilidadToolStripMenuItem.Size = New System.Drawing.Size(205, 22)
+        Me.AcercaDeStrTrazabilidadToolStripMenuItem.Text = "Acerca de LorvaRa"
         '
         'SplitPanelIzda
         '

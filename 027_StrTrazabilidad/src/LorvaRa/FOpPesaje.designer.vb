@@ -294,7 +294,7 @@ Partial Class FOpPesaje
         Me.BFinRecepcion = New DevExpress.XtraEditors.SimpleButton()
         Me.LInfoCom = New DevExpress.XtraEditors.LabelControl()
         Me.BGrabar = New DevExpress.XtraEditors.SimpleButton()
-        Me.WS_StrDatos1 = New LorvaRa.WS_STR.WS_StrDatos()
+        Me.WS_StrDatos1 = New StrTrazabilidad.WS_STR.WS_StrDatos()
         CType(Me.GridResumen, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TileView1, System.ComponentModel.ISupportInitialize).BeginInit()

@@ -2,7 +2,7 @@ Imports CalriRia.ModGlobal
 Imports SW.Util
 
 Namespace LorvaRa
-Public Class LorvaRaConfiguracion
+Public Class StrTrazabilidadConfiguracion
 #Region " Constructor"
 
     Public Property Nombre As String
