@@ -1,0 +1,149 @@
+// Stand-in for DevExpress.XtraGrid.GridControl: shows its DataSource through its MainView in a Windows Forms DataGridView.
+using System;
+using System.Collections;
+using System.ComponentModel;
+using System.Drawing;
+using System.IO;
+using System.Text;
+using System.Windows.Forms;
+using DevExpress.XtraGrid.Views.Base;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraGrid
+{
+    public partial class GridControl : Control, ISupportInitialize
+    {
+        object dataSource; string dataMember = ""; BaseView mainView; int init;
+        internal readonly DataGridView Grid;
+
+        public GridControl()
+        {
+            Grid = new DataGridView
+            {
+                Dock = DockStyle.Fill, AutoGenerateColumns = false, AllowUserToAddRows = false, AllowUserToDeleteRows = false,
+                RowHeadersWidth = 24, SelectionMode = DataGridViewSelectionMode.FullRowSelect, BackgroundColor = SystemColors.Window,
+                AllowUserToResizeRows = false, BorderStyle = System.Windows.Forms.BorderStyle.None
+            };
+            Controls.Add(Grid);
+            Size = new Size(400, 200);
+        }
+
+        public object DataSource { get => dataSource; set { dataSource = value; DataSourceChanged?.Invoke(this, EventArgs.Empty); Rebind(); } }
+        public string DataMember { get => dataMember; set { dataMember = value ?? ""; Rebind(); } }
+        public event EventHandler DataSourceChanged;
+
+        public BaseView MainView
+        {
+            get => mainView;
+            set
+            {
+                if (mainView == value) return;
+                mainView?.Detach();
+                mainView = value;
+                if (value != null) { value.GridControl = this; if (!ViewCollection.Contains(value)) ViewCollection.Add(value); }
+                Rebind();
+            }
+        }
+        public BaseView DefaultView => mainView;
+        public BaseView FocusedView { get => mainView; set { } }
+        public ViewRepositoryCollection ViewCollection { get; } = new ViewRepositoryCollection();
+        public ViewRepositoryCollection Views => ViewCollection;
+        public GridLevelNode LevelTree { get; } = new GridLevelNode();
+        public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
+        public PersistentRepository ExternalRepository { get; set; }
+        public XtraBars.BarManager MenuManager { get; set; }
+        public Utils.ToolTipController ToolTipController { get; set; }
+        public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
+        public bool UseEmbeddedNavigator { get; set; }
+        public bool ShowOnlyPredefinedDetails { get; set; }
+        public bool UseDisabledStatePainter { get; set; } = true;
+        public ControlNavigator EmbeddedNavigator { get; } = new ControlNavigator();
+        public bool IsLoading => init > 0;
+
+        /// <summary>Binds the main view to the data source again.</summary>
+        internal void Rebind() { if (init == 0 && mainView != null) mainView.Bind(); }
+        public void RefreshDataSource() { mainView?.RefreshData(); }
+        public void ForceInitialize() { Rebind(); }
+        public void BeginInit() => init++;
+        public void EndInit() { if (init > 0) init--; Rebind(); }
+        public void BeginUpdate() => Grid.SuspendLayout();
+        public void EndUpdate() => Grid.ResumeLayout();
+
+        public void ShowPrintPreview() => mainView?.ShowPrintPreview();
+        public void ShowRibbonPrintPreview() => ShowPrintPreview();
+        public void Print() => mainView?.Print();
+        public void ExportToXls(string path) => mainView?.ExportToXls(path);
+        public void ExportToXlsx(string path) => mainView?.ExportToXlsx(path);
+        public void ExportToCsv(string path) => mainView?.ExportToCsv(path);
+        public void ExportToHtml(string path) => mainView?.ExportToHtml(path);
+        public void ExportToPdf(string path) => mainView?.ExportToPdf(path);
+        public void ExportToText(string path) => mainView?.ExportToCsv(path);
+    }
+
+    public partial class ControlNavigator
+    {
+        public ControlNavigatorButtons Buttons { get; } = new ControlNavigatorButtons();
+        public bool TextStringVisible { get; set; }
+    }
+    public partial class ControlNavigatorButtons
+    {
+        public NavigatorButton Append { get; } = new NavigatorButton();
+        public NavigatorButton Remove { get; } = new NavigatorButton();
+        public NavigatorButton Edit { get; } = new NavigatorButton();
+        public NavigatorButton EndEdit { get; } = new NavigatorButton();
+        public NavigatorButton CancelEdit { get; } = new NavigatorButton();
+    }
+    public partial class NavigatorButton { public bool Visible { get; set; } = true; public bool Enabled { get; set; } = true; }
+
+    public partial class ViewRepositoryCollection : CollectionBase
+    {
+        public BaseView this[int index] => (BaseView)List[index];
+        public int Add(BaseView view) => List.Add(view);
+        public void AddRange(BaseView[] views) { foreach (var v in views) if (!List.Contains(v)) List.Add(v); }
+        public bool Contains(BaseView view) => List.Contains(view);
+    }
+
+    /// <summary>Levels of master-detail data (stored: details are not shown).</summary>
+    public partial class GridLevelNode
+    {
+        public GridLevelNode() { }
+        public GridLevelNode(string relationName, BaseView template) { RelationName = relationName; LevelTemplate = template; }
+        public string RelationName { get; set; }
+        public BaseView LevelTemplate { get; set; }
+        public GridLevelNodeCollection Nodes { get; } = new GridLevelNodeCollection();
+    }
+    public partial class GridLevelNodeCollection : CollectionBase
+    {
+        public GridLevelNode this[int index] => (GridLevelNode)List[index];
+        public int Add(GridLevelNode node) => List.Add(node);
+        public GridLevelNode Add(string relationName, BaseView template) { var n = new GridLevelNode(relationName, template); List.Add(n); return n; }
+        public void AddRange(GridLevelNode[] nodes) { foreach (var n in nodes) List.Add(n); }
+    }
+
+    public static partial class GridControlExport
+    {
+        /// <summary>Writes the visible rows of a view as delimited text, or as an html table.</summary>
+        internal static void Write(ColumnView view, string path, string sep, bool html)
+        {
+            var cols = view.VisibleColumnsOrdered();
+            var sb = new StringBuilder();
+            if (html) sb.Append("<html><body><table border=\"1\"><tr>");
+            for (int c = 0; c < cols.Count; c++) sb.Append(html ? "<th>" + Esc(cols[c].GetCaption()) + "</th>" : (c > 0 ? sep : "") + Quote(cols[c].GetCaption(), sep));
+            sb.Append(html ? "</tr>" : "\r\n");
+            for (int r = 0; r < view.RowCount; r++)
+            {
+                if (html) sb.Append("<tr>");
+                for (int c = 0; c < cols.Count; c++)
+                {
+                    string t = view.GetRowCellDisplayText(r, cols[c]);
+                    sb.Append(html ? "<td>" + Esc(t) + "</td>" : (c > 0 ? sep : "") + Quote(t, sep));
+                }
+                sb.Append(html ? "</tr>" : "\r\n");
+            }
+            if (html) sb.Append("</table></body></html>");
+            File.WriteAllText(path, sb.ToString(), Encoding.UTF8);
+        }
+        static string Esc(string s) => System.Net.WebUtility.HtmlEncode(s ?? "");
+        static string Quote(string s, string sep) => s != null && (s.Contains(sep) || s.Contains("\"") || s.Contains("\n")) ? "\"" + s.Replace("\"", "\"\"") + "\"" : s;
+    }
+}
