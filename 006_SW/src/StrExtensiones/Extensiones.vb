@@ -272,6 +272,12 @@ Public Module Extensiones
 #End Region
 
 #Region "Tablas y arrays"
+    ''' <summary>Exchanges the two values.</summary>
+    Public Sub Swap(Of T)(ByRef a As T, ByRef b As T)
+        Dim x As T = a
+        a = b
+        b = x
+    End Sub
     ''' <summary>Column names of the table, comma separated.</summary>
     <Extension()>
     Public Function DT_DimeCampos(dt As DataTable) As String
