@@ -3,7 +3,7 @@ Imports SL.Datos
 Imports StrExtensiones.Extensiones
 Imports System.Data.SqlClient
 Imports LorvaRa.StrCoreWin
-Imports LorvaRa.WS_STR
+Imports StrTrazabilidad.WS_STR
 
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.BandedGrid
@@ -777,7 +777,7 @@ Public Class FPocketPc
     End Sub
 
     Private Sub BTarifas_Click_1(sender As Object, e As EventArgs) Handles BTarifas.Click
-        LorvaRa.StrT.Datos.Tarifas.Seleccionar(TTarifas, True, "", "Seleccione tarifa", "V")
+        StrTrazabilidad.StrT.Datos.Tarifas.Seleccionar(TTarifas, True, "", "Seleccione tarifa", "V")
     End Sub
 
 #End Region
