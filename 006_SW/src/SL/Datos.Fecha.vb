@@ -36,6 +36,15 @@ Partial Public Class Datos
             Return f.TimeOfDay.Ticks <> 0
         End Function
 
+        ''' <summary>The date as text in the format given (short date by default).</summary>
+        Public Shared Function sFecha(f As Date, Optional formato As String = "d") As String
+            Return f.ToString(formato)
+        End Function
+
+        Public Shared Function Diferencia_Horas(desde As Date, hasta As Date) As Double
+            Return (hasta - desde).TotalHours
+        End Function
+
         Public Shared Function Diferencia_Segundos(desde As Date, hasta As Date) As Double
             Return (hasta - desde).TotalSeconds
         End Function

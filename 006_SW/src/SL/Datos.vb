@@ -355,7 +355,7 @@ Partial Public Class Datos
     End Class
 
     ''' <summary>GS1 check digits of EAN-8, EAN-13, EAN-14 and SSCC codes.</summary>
-    Public Class __CodigosBarras
+    Partial Public Class __CodigosBarras
         ''' <summary>
         ''' Check digit (as text) of a code given without it: the digits are weighted 3,1,3...
         ''' from the right and the digit brings the sum to a multiple of 10. "" when the code holds
@@ -372,6 +372,53 @@ Partial Public Class Datos
                 peso = If(peso = 3, 1, 3)
             Next
             Return ((10 - (suma Mod 10)) Mod 10).ToString
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Texts for the EAN bar-code fonts (the common "code EAN13" font layout): digits of the
+    ''' left half as letters A-J (set A) or K-T (set B), "*" as the centre guard, the right half
+    ''' as a-j and "+" as the end guard. A code without its check digit gets it. "" when the code
+    ''' is not 7/8 or 12/13 digits.
+    ''' </summary>
+    Partial Public Class __CodigosBarras
+        Public Shared Function __Ean13_T(codigo As String, Optional complemento As String = "") As String
+            Dim c = If(codigo, "").Trim
+            If Not c.All(Function(x) Char.IsDigit(x)) Then Return ""
+            If c.Length = 12 Then c &= __DigitoEan(c)
+            If c.Length <> 13 Then Return ""
+            Dim d = Function(i As Integer) AscW(c(i)) - 48
+            Dim primero = d(0)
+            ' Which of positions 2 to 6 (0-based) use set A, for each first digit.
+            Dim juegoA = {"AAAAA", "ABABB", "ABBAB", "ABBBA", "BAABB", "BBAAB", "BBBAA", "BABAB", "BABBA", "BBABA"}(primero)
+            Dim sb As New StringBuilder
+            sb.Append(c(0)).Append(ChrW(65 + d(1)))
+            For i As Integer = 2 To 6
+                sb.Append(ChrW(If(juegoA(i - 2) = "A"c, 65, 75) + d(i)))
+            Next
+            sb.Append("*"c)
+            For i As Integer = 7 To 12
+                sb.Append(ChrW(97 + d(i)))
+            Next
+            sb.Append("+"c)
+            Return sb.ToString & complemento
+        End Function
+
+        Public Shared Function __Ean8_T(codigo As String, Optional complemento As String = "") As String
+            Dim c = If(codigo, "").Trim
+            If Not c.All(Function(x) Char.IsDigit(x)) Then Return ""
+            If c.Length = 7 Then c &= __DigitoEan(c)
+            If c.Length <> 8 Then Return ""
+            Dim sb As New StringBuilder(":")
+            For i As Integer = 0 To 3
+                sb.Append(ChrW(65 + AscW(c(i)) - 48))
+            Next
+            sb.Append("*"c)
+            For i As Integer = 4 To 7
+                sb.Append(ChrW(97 + AscW(c(i)) - 48))
+            Next
+            sb.Append("+"c)
+            Return sb.ToString & complemento
         End Function
     End Class
 

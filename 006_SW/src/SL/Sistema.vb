@@ -274,6 +274,20 @@ Public Class Sistema
             End Try
         End Function
 
+        ''' <summary>True when another program holds the file open, so it cannot be opened for writing.</summary>
+        Public Shared Function EstaBloqueado(archivo As String) As Boolean
+            If Not File.Exists(archivo) Then Return False
+            Try
+                Using fs = File.Open(archivo, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                End Using
+                Return False
+            Catch ex As IOException
+                Return True
+            Catch ex As UnauthorizedAccessException
+                Return True
+            End Try
+        End Function
+
         ''' <summary>Extension of the file without the dot.</summary>
         Public Shared Function Extension(archivo As String) As String
             Return Path.GetExtension(If(archivo, "")).TrimStart("."c)

@@ -17,7 +17,7 @@ Partial Public Class Form
                 Dim Sumar As Boolean
                 Dim Ancho As Integer
                 Dim CalcularMedia As Boolean
-                ''' <summary>With CalcularMedia the totals row divides this column's sum by the sum of column MediaColumnaNumerador (a weighted average), or by the row count when it is 0.</summary>
+                ''' <summary>With CalcularMedia the totals row holds this column's average weighted by column MediaColumnaNumerador (a price weighted by kilos), or the plain average when it is 0.</summary>
                 Dim MediaColumnaNumerador As Integer
             End Structure
 
@@ -53,6 +53,7 @@ Partial Public Class Form
                         Next
                     End If
                     Dim sumas(datos.Columns.Count - 1) As Double
+                    Dim ponderadas(datos.Columns.Count - 1) As Double
                     Dim hayTotales = props.Values.Any(Function(p) p.Sumar OrElse p.CalcularMedia)
                     For Each r As DataRow In datos.Rows
                         Dim it As WF.ListViewItem = Nothing
@@ -61,7 +62,12 @@ Partial Public Class Form
                             Dim p As PropiedadesColumnas = Nothing
                             Dim tieneP = props.TryGetValue(i, p)
                             Dim s As String = FormatearValor(v, If(tieneP, p.Formato, ""))
-                            If tieneP AndAlso (p.Sumar OrElse p.CalcularMedia) Then sumas(i) += StrExtensiones.A_Double_O(v)
+                            If tieneP AndAlso (p.Sumar OrElse p.CalcularMedia) Then
+                                sumas(i) += StrExtensiones.A_Double_O(v)
+                                If p.CalcularMedia AndAlso p.MediaColumnaNumerador > 0 AndAlso p.MediaColumnaNumerador < datos.Columns.Count Then
+                                    ponderadas(i) += StrExtensiones.A_Double_O(v) * StrExtensiones.A_Double_O(r(p.MediaColumnaNumerador))
+                                End If
+                            End If
                             If it Is Nothing Then
                                 it = New WF.ListViewItem(s)
                             Else
@@ -80,8 +86,9 @@ Partial Public Class Form
                             Dim s As String = ""
                             If props.TryGetValue(i, p) Then
                                 If p.CalcularMedia Then
-                                    Dim den = If(p.MediaColumnaNumerador > 0 AndAlso p.MediaColumnaNumerador < sumas.Length, sumas(p.MediaColumnaNumerador), datos.Rows.Count)
-                                    s = If(den = 0, "", FormatearValor(sumas(i) / den, p.Formato))
+                                    Dim ponderada = p.MediaColumnaNumerador > 0 AndAlso p.MediaColumnaNumerador < sumas.Length
+                                    Dim den = If(ponderada, sumas(p.MediaColumnaNumerador), datos.Rows.Count)
+                                    s = If(den = 0, "", FormatearValor(If(ponderada, ponderadas(i), sumas(i)) / den, p.Formato))
                                 ElseIf p.Sumar Then
                                     s = FormatearValor(sumas(i), p.Formato)
                                 End If
@@ -324,6 +331,19 @@ Partial Public Class Form
             Public Sub New(grid As WF.DataGridView)
                 Me.Grid = grid
             End Sub
+
+            ''' <summary>Copies the grid as tab-separated text (with titles unless sinTitulos; only the chosen rows with soloSeleccion).</summary>
+            Public Function CopiarListado(Optional sinTitulos As Boolean = False, Optional soloSeleccion As Boolean = False) As Boolean
+                If Grid Is Nothing Then Return False
+                Dim cols = Grid.Columns.Cast(Of WF.DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList
+                Dim sb As New StringBuilder
+                If Not sinTitulos Then sb.AppendLine(String.Join(vbTab, cols.Select(Function(c) c.HeaderText)))
+                For Each r As WF.DataGridViewRow In Grid.Rows
+                    If r.IsNewRow OrElse (soloSeleccion AndAlso Not r.Selected) Then Continue For
+                    sb.AppendLine(String.Join(vbTab, cols.Select(Function(c) Convert.ToString(r.Cells(c.Index).FormattedValue))))
+                Next
+                Return Sistema.CopiarTexto(sb.ToString)
+            End Function
 
             Public Function Imprimir(Optional titulo As String = "", Optional subtitulo As String = "", Optional pie As String = "", Optional fuente As Font = Nothing) As Boolean
                 If Grid Is Nothing Then Return False

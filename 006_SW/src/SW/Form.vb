@@ -18,6 +18,42 @@ Partial Public Class Form
         ''' <summary>True while a form fills its controls, so change handlers can skip that work.</summary>
         Public Property Rellenando As Boolean
 
+        ''' <summary>Where Enter_ColocaTextoCampo shows the Tag (the field) of the control entered.</summary>
+        Public Property EtiquetaTag As Object
+
+        ''' <summary>Every box inside the container turns its text red when the user changes it (not while Rellenando).</summary>
+        Public Sub ColocarRojoAlCambiar(contenedor As WF.Control, Optional recursivo As Boolean = True)
+            For Each c As WF.Control In contenedor.Controls
+                If TypeOf c Is WF.TextBoxBase OrElse TypeOf c Is WF.ComboBox Then
+                    RemoveHandler c.TextChanged, AddressOf Rojo_TextChanged
+                    AddHandler c.TextChanged, AddressOf Rojo_TextChanged
+                ElseIf TypeOf c Is WF.CheckBox Then
+                    RemoveHandler CType(c, WF.CheckBox).CheckedChanged, AddressOf Rojo_TextChanged
+                    AddHandler CType(c, WF.CheckBox).CheckedChanged, AddressOf Rojo_TextChanged
+                End If
+                If recursivo AndAlso c.Controls.Count > 0 Then ColocarRojoAlCambiar(c, True)
+            Next
+        End Sub
+
+        Private Sub Rojo_TextChanged(sender As Object, e As EventArgs)
+            If Not Rellenando Then CType(sender, WF.Control).ForeColor = Color.Red
+        End Sub
+
+        ''' <summary>Entering a control inside the container shows its Tag in EtiquetaTag.</summary>
+        Public Sub Enter_ColocaTextoCampo(contenedor As WF.Control)
+            For Each c As WF.Control In contenedor.Controls
+                If c.Tag IsNot Nothing Then
+                    RemoveHandler c.Enter, AddressOf ColocaTextoCampo_Enter
+                    AddHandler c.Enter, AddressOf ColocaTextoCampo_Enter
+                End If
+                If c.Controls.Count > 0 Then Enter_ColocaTextoCampo(c)
+            Next
+        End Sub
+
+        Private Sub ColocaTextoCampo_Enter(sender As Object, e As EventArgs)
+            If EtiquetaTag IsNot Nothing Then EtiquetaTag.Text = Convert.ToString(CType(sender, WF.Control).Tag)
+        End Sub
+
         ''' <summary>
         ''' F12 in a text box named "T..." clicks the button "B..." of the same form (TFecha opens
         ''' BFecha's calendar). Given a form or container, every such text box inside it gets it.
@@ -149,6 +185,27 @@ Partial Public Class Form
     Public Shared Sub ColocarEventosSeleccionarF12(ctrl As WF.Control)
         __Eventos.ColocarEventosSeleccionarF12(ctrl)
     End Sub
+
+    ''' <summary>Handle of the innermost control of this program under the screen point (0 when none).</summary>
+    Public Shared Function WindowFromPoint(punto As Point) As Integer
+        For Each f As WF.Form In WF.Application.OpenForms
+            If Not f.Visible OrElse Not f.Bounds.Contains(punto) Then Continue For
+            Dim c As WF.Control = f
+            Do
+                Dim h = c.GetChildAtPoint(c.PointToClient(punto), WF.GetChildAtPointSkip.Invisible)
+                If h Is Nothing Then Exit Do
+                c = h
+            Loop
+            Return c.Handle.ToInt32
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>Text of the control (of this program) with that handle; "" when there is none.</summary>
+    Public Shared Function TextoVentana(handle As Integer) As String
+        Dim c = WF.Control.FromHandle(New IntPtr(handle))
+        Return If(c Is Nothing, "", c.Text)
+    End Function
 #End Region
 
 #Region "Posicion"

@@ -405,6 +405,38 @@ Public Class __Imagenes
         Ellipse
         Rectangle
         Hexagon
+        ' Iconos que piden las demás partes
+        CancelSvg
+        Cerrar
+        CrystalImageGalleryPanoramaZoomFitHover
+        CrystalImageGalleryPanoramaZoomInHover
+        CrystalImageGalleryPanoramaZoomOutHover
+        CrystalImageGalleryVCRPlaybackFirstHover
+        CrystalImageGalleryVCRPlaybackLastHover
+        CrystalImageGalleryVCRPlaybackNextHover
+        CrystalImageGalleryVCRPlaybackPrevHover
+        DisqueteSvg
+        Extras
+        Herramientas
+        ImprimirDocSvg
+        OkSvg
+        Permiso_Conceder
+        Permiso_Denegar
+        Permiso_Todos_Conceder
+        Permiso_Todos_Denegar
+        Settings
+        SvgLayout
+        SvgStrImageDatabase_70x70
+        SvgStrImagePropiedades_68x68
+        Vinculos
+        VistaValeSvg
+        call_2_8x8
+        cerrarperiodo
+        flecha_derecha_circulo
+        flecha_izquierda_circulo
+        leer_codigo_barras
+        puzzle_piece_3_11x11
+        stop_circle_16x16
     End Enum
     ''' <summary>
     ''' The path is returned without a trailing separator. It relies on the "\" separator used on

@@ -22,6 +22,8 @@ Public Class FEdRegistro
     Private _esNuevo As Boolean
     Private _columnas As DataColumnCollection
     Private _original As DataRow
+    Private _claveCampo As String = ""
+    Private _claveValor As Object
 
     Public Sub New()
         _panel.ColumnStyles.Add(New WF.ColumnStyle(WF.SizeType.Absolute, 160))
@@ -49,6 +51,36 @@ Public Class FEdRegistro
         Return Abrir(db, sql, titulo, True, padre)
     End Function
 
+    ''' <summary>Edits the row of tabla whose column claveCampo holds claveValor.</summary>
+    Public Function EditarFila(db As SL.__DB, tabla As String, claveCampo As String, claveValor As Object, Optional titulo As String = "", Optional padre As WF.Form = Nothing) As Boolean
+        _claveCampo = claveCampo
+        _claveValor = claveValor
+        Return Abrir(db, "SELECT * FROM " & tabla, titulo, False, padre)
+    End Function
+
+    ''' <summary>Runs a statement whose values are the parameters @p0, @p1... given in order; returns the rows affected.</summary>
+    Friend Shared Function EjecutarConParametros(db As SL.__DB, sql As String, ParamArray valores As Object()) As Integer
+        Return CInt(Comando(db, sql, valores, False))
+    End Function
+
+    Private Shared Function Comando(db As SL.__DB, sql As String, valores As Object(), leer As Boolean) As Object
+        Using cmd = db.Conexion.CreateCommand
+            cmd.CommandText = sql
+            For i As Integer = 0 To valores.Length - 1
+                Dim p = cmd.CreateParameter
+                p.ParameterName = "@p" & i
+                p.Value = If(valores(i), DBNull.Value)
+                cmd.Parameters.Add(p)
+            Next
+            If Not leer Then Return cmd.ExecuteNonQuery
+            Dim dt As New DataTable
+            Using r = cmd.ExecuteReader
+                dt.Load(r)
+            End Using
+            Return dt
+        End Using
+    End Function
+
     ''' <summary>Table and condition of "SELECT ... FROM table [alias] [WHERE condition] [ORDER BY ...]".</summary>
     Friend Shared Function Descomponer(sql As String, ByRef tabla As String, ByRef condicion As String) As Boolean
         Dim m = Regex.Match(sql, "\bFROM\s+([^\s,()]+)(?:\s+(?!WHERE\b|ORDER\b|GROUP\b)\w+)?(?:\s+WHERE\s+(.*?))?(?:\s+ORDER\s+BY\s+.*|\s+GROUP\s+BY\s+.*)?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
@@ -63,7 +95,12 @@ Public Class FEdRegistro
             _db = db
             _esNuevo = esNuevo
             If Not Descomponer(sql, _tabla, _condicion) Then Throw New ArgumentException("Consulta no editable: " & sql)
-            Dim dt = db.DataTable(sql)
+            Dim dt As DataTable
+            If _claveCampo <> "" Then
+                dt = CType(Comando(db, sql & " WHERE " & _claveCampo & "=@p0", {_claveValor}, True), DataTable)
+            Else
+                dt = db.DataTable(sql)
+            End If
             If dt Is Nothing Then Return False
             If Not esNuevo Then
                 If dt.Rows.Count = 0 Then
@@ -131,6 +168,12 @@ Public Class FEdRegistro
             valores.Add(v)
         Next
         If campos.Count = 0 Then Return True
+        If _claveCampo <> "" Then
+            Dim sets = campos.Select(Function(c, i) c & "=@p" & i).ToList
+            valores.Add(_claveValor)
+            Return EjecutarConParametros(_db, "UPDATE " & _tabla & " SET " & String.Join(",", sets) & " WHERE " & _claveCampo & "=@p" & campos.Count, valores.ToArray) > 0
+        End If
+        If Not _esNuevo AndAlso _condicion = "" Then Throw New InvalidOperationException("La consulta no identifica el registro: falta la condición WHERE")
         If _esNuevo Then Return _db.NuevoRegistro(_tabla, campos.ToArray, valores.ToArray) <> 0
         Return _db.Actualizar(_tabla, _condicion, campos.ToArray, valores.ToArray)
     End Function

@@ -2,16 +2,18 @@ Imports WF = System.Windows.Forms
 
 Namespace SW
 ''' <summary>
-''' A query's rows in a grid. As a picker (seleccionar) a double click, Enter or Seleccionar
+''' A query's rows in a list. As a picker (seleccionar) a double click, Enter or Seleccionar
 ''' returns the first column of the chosen rows in Seleccion (comma separated) and the second in
-''' SeleccionNombre. With permitirEditar the rows can be changed, added and deleted and are
-''' written back to the table with Grabar (asked on closing when there are changes).
+''' SeleccionNombre. With permitirEditar rows of the query's table can be added, edited
+''' (through FEdRegistro) and deleted; the first column identifies the row.
 ''' </summary>
 Public Class FGrDatos
     Private _db As SL.__DB
-    Private _ds As DataSet
-    Private _adaptador As IDbDataAdapter
+    Private _sql As String = ""
     Private _seleccionar As Boolean
+    Private _editable As Boolean
+    Private _tabla As String = ""
+    Private _ajustarColumnas As Boolean = True
 
     ''' <summary>First column of the chosen rows, comma separated ("" when nothing was chosen).</summary>
     Public Property Seleccion As String = ""
@@ -22,11 +24,35 @@ Public Class FGrDatos
             Return SeleccionNombre
         End Get
     End Property
-    ''' <summary>Formats and totals of the columns (index, format, sum).</summary>
+    ''' <summary>Formats, widths and totals of the columns.</summary>
     Public Property PropColumnas As Form.Control.LV.PropiedadesColumnas()
 
+    ''' <summary>A text shown above the list (the conditions of a report, for example).</summary>
+    Public Property z_InfoListado As String
+        Get
+            Return LInfoListado.Text
+        End Get
+        Set(value As String)
+            LInfoListado.Text = value
+            LInfoListado.Visible = Not String.IsNullOrEmpty(value)
+        End Set
+    End Property
+
+    ''' <summary>Setting a table (or DataView) fills the list with it.</summary>
+    Public Property DataSource As Object
+        Get
+            Return LV.Tag
+        End Get
+        Set(value As Object)
+            LV.Tag = value
+            Dim dt As DataTable = If(TypeOf value Is DataView, CType(value, DataView).ToTable, TryCast(value, DataTable))
+            Form.Control.LV.RellenaLV(LV, dt, PropColumnas, True, 0, _ajustarColumnas)
+            LInfo.Text = If(dt Is Nothing, "", dt.Rows.Count & " filas")
+        End Set
+    End Property
+
     ''' <summary>
-    ''' Shows the rows of sql. Modal unless an MDI parent is given for a list that is not a picker;
+    ''' Shows the rows of sql. Modal unless an MDI parent is given for a list that is not a picker.
     ''' True when the list could be shown.
     ''' </summary>
     Public Function MostrarLista(db As SL.__DB, sql As String, Optional titulo As String = "", Optional maximizar As Boolean = False,
@@ -35,22 +61,19 @@ Public Class FGrDatos
                                  Optional padre As WF.Form = Nothing) As Boolean
         Try
             _db = db
+            _sql = sql
             _seleccionar = seleccionar
+            _ajustarColumnas = ajustarColumnas
+            _editable = permitirEditar AndAlso FEdRegistro.Descomponer(sql, _tabla, "")
             Seleccion = ""
             SeleccionNombre = ""
             Me.Text = If(titulo = "", sql, titulo)
-            _ds = db.DataSet(sql, _adaptador)
-            If _ds Is Nothing OrElse _ds.Tables.Count = 0 Then Return False
-            Grid.DataSource = _ds.Tables(0)
-            Grid.ReadOnly = Not permitirEditar
-            Grid.AllowUserToAddRows = permitirEditar
-            Grid.AllowUserToDeleteRows = permitirEditar
-            Grid.MultiSelect = multiSeleccion
-            Grid.SelectionMode = If(permitirEditar, WF.DataGridViewSelectionMode.RowHeaderSelect, WF.DataGridViewSelectionMode.FullRowSelect)
+            LV.MultiSelect = multiSeleccion
             TSB_Seleccionar.Visible = seleccionar
-            TSB_Grabar.Visible = permitirEditar
-            AplicarPropiedades()
-            If ajustarColumnas Then Grid.AutoResizeColumns(WF.DataGridViewAutoSizeColumnsMode.DisplayedCells)
+            TSB_Nuevo.Visible = _editable
+            TSB_Editar.Visible = _editable
+            TSB_Borrar.Visible = _editable
+            If Not Rellenar() Then Return False
             If maximizar Then Me.WindowState = WF.FormWindowState.Maximized
             If padre IsNot Nothing AndAlso padre.IsMdiContainer AndAlso Not seleccionar Then
                 Me.MdiParent = padre
@@ -65,85 +88,106 @@ Public Class FGrDatos
         End Try
     End Function
 
-    Private Sub AplicarPropiedades()
-        Dim dt = _ds.Tables(0)
-        Dim totales As New List(Of String)
-        LInfo.Text = dt.Rows.Count & " filas"
-        If PropColumnas Is Nothing Then Return
-        For Each p In PropColumnas
-            If p.Columna < 0 OrElse p.Columna >= Grid.Columns.Count Then Continue For
-            Dim c = Grid.Columns(p.Columna)
-            If Not String.IsNullOrEmpty(p.Formato) Then c.DefaultCellStyle.Format = p.Formato
-            If p.Ancho > 0 Then c.Width = p.Ancho
-            If p.Sumar Then
-                Dim s = dt.AsEnumerable.Sum(Function(r) StrExtensiones.A_Double_O(r(p.Columna)))
-                totales.Add(c.HeaderText & ": " & s.ToString(If(p.Formato, "")))
-            End If
-        Next
-        If totales.Count > 0 Then LInfo.Text &= "   " & String.Join("   ", totales)
-    End Sub
+    Private Function Rellenar() As Boolean
+        Dim dt = _db.DataTable(_sql)
+        If dt Is Nothing Then Return False
+        DataSource = dt
+        Return True
+    End Function
+
+    Private Function ElementosElegidos() As List(Of WF.ListViewItem)
+        Dim l = LV.SelectedItems.Cast(Of WF.ListViewItem).Where(Function(i) Not Equals(i.Tag, "TOTAL")).ToList
+        If l.Count = 0 AndAlso LV.FocusedItem IsNot Nothing AndAlso Not Equals(LV.FocusedItem.Tag, "TOTAL") Then l.Add(LV.FocusedItem)
+        Return l
+    End Function
 
     Private Sub Elegir()
-        If Not _seleccionar Then Return
-        Dim filas = Grid.SelectedRows.Cast(Of WF.DataGridViewRow).Where(Function(r) Not r.IsNewRow).OrderBy(Function(r) r.Index).ToList
-        If filas.Count = 0 AndAlso Grid.CurrentRow IsNot Nothing AndAlso Not Grid.CurrentRow.IsNewRow Then filas.Add(Grid.CurrentRow)
-        If filas.Count = 0 Then Return
-        Seleccion = String.Join(",", filas.Select(Function(r) Convert.ToString(r.Cells(0).Value)))
-        SeleccionNombre = If(Grid.Columns.Count > 1, String.Join(",", filas.Select(Function(r) Convert.ToString(r.Cells(1).Value))), "")
+        If Not _seleccionar Then
+            If _editable Then Editar()
+            Return
+        End If
+        Dim items = ElementosElegidos()
+        If items.Count = 0 Then Return
+        Seleccion = String.Join(",", items.Select(Function(i) i.Text))
+        SeleccionNombre = String.Join(",", items.Select(Function(i) If(i.SubItems.Count > 1, i.SubItems(1).Text, "")))
         Me.DialogResult = WF.DialogResult.OK
         If Me.MdiParent IsNot Nothing Then Me.Close()
     End Sub
 
-    ''' <summary>Writes the changes; True when there were none or they were written.</summary>
-    Public Function Grabar() As Boolean
-        Grid.EndEdit()
-        If _ds Is Nothing OrElse Not _ds.HasChanges Then Return True
-        Return _db.DataSetAplicarCambios(_ds, _adaptador, False, 0)
+    ''' <summary>The table column that identifies a row: the list's first column.</summary>
+    Private Function ColumnaClave() As String
+        Return If(LV.Columns.Count > 0, LV.Columns(0).Name, "")
     End Function
 
-    Private Sub Grid_CellDoubleClick(sender As Object, e As WF.DataGridViewCellEventArgs) Handles Grid.CellDoubleClick
-        If e.RowIndex >= 0 AndAlso Grid.ReadOnly Then Elegir()
+    Private Function ValorClave(it As WF.ListViewItem) As Object
+        Dim r = TryCast(it.Tag, DataRow)
+        Return If(r Is Nothing, CObj(it.Text), r(0))
+    End Function
+
+    Private Sub Editar()
+        Dim items = ElementosElegidos()
+        If items.Count = 0 Then Return
+        Dim f As New FEdRegistro
+        If f.EditarFila(_db, _tabla, ColumnaClave, ValorClave(items(0)), Me.Text) Then Rellenar()
+    End Sub
+
+    Private Sub TSB_Nuevo_Click(sender As Object, e As EventArgs) Handles TSB_Nuevo.Click
+        Dim f As New FEdRegistro
+        If f.NuevoRegistro(_db, "SELECT * FROM " & _tabla, Me.Text) Then Rellenar()
+    End Sub
+
+    Private Sub TSB_Editar_Click(sender As Object, e As EventArgs) Handles TSB_Editar.Click
+        Editar()
+    End Sub
+
+    Private Sub TSB_Borrar_Click(sender As Object, e As EventArgs) Handles TSB_Borrar.Click
+        Dim items = ElementosElegidos()
+        If items.Count = 0 Then Return
+        If MsgBox("¿Borrar " & items.Count & " registro(s)?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Return
+        For Each it In items
+            FEdRegistro.EjecutarConParametros(_db, "DELETE FROM " & _tabla & " WHERE " & ColumnaClave() & "=@p0", ValorClave(it))
+        Next
+        Rellenar()
+    End Sub
+
+    Private Sub LV_DoubleClick(sender As Object, e As EventArgs) Handles LV.DoubleClick
+        Elegir()
     End Sub
 
     Private Sub FGrDatos_KeyDown(sender As Object, e As WF.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = WF.Keys.Enter AndAlso _seleccionar AndAlso Grid.ReadOnly Then
-            e.Handled = True
-            Elegir()
-        ElseIf e.KeyCode = WF.Keys.Escape Then
-            Me.Close()
-        End If
+        Select Case e.KeyCode
+            Case WF.Keys.Enter
+                e.Handled = True
+                Elegir()
+            Case WF.Keys.F3
+                Form.Control.LV.BuscarTexto(LV, True)
+            Case WF.Keys.Escape
+                Me.Close()
+        End Select
+    End Sub
+
+    Private Sub LV_ColumnClick(sender As Object, e As WF.ColumnClickEventArgs) Handles LV.ColumnClick
+        Form.Control.LV.Ordenar(LV, e.Column)
     End Sub
 
     Private Sub TSB_Seleccionar_Click(sender As Object, e As EventArgs) Handles TSB_Seleccionar.Click
         Elegir()
     End Sub
 
-    Private Sub TSB_Grabar_Click(sender As Object, e As EventArgs) Handles TSB_Grabar.Click
-        If Grabar() Then LInfo.Text = "Cambios grabados"
+    Private Sub TSB_Buscar_Click(sender As Object, e As EventArgs) Handles TSB_Buscar.Click
+        Form.Control.LV.BuscarTexto(LV, False)
     End Sub
 
     Private Sub TSB_Copiar_Click(sender As Object, e As EventArgs) Handles TSB_Copiar.Click
-        If _ds IsNot Nothing Then Sistema.CopiarTexto(SL.Datos.A_Texto(_ds.Tables(0), True))
+        Form.Control.LV.Copiar(LV)
     End Sub
 
     Private Sub TSB_Imprimir_Click(sender As Object, e As EventArgs) Handles TSB_Imprimir.Click
-        Call New Form.Control.__DataGr(Grid).Imprimir(Me.Text)
+        Form.Control.LV.Imprimir(LV, Me.Text, z_InfoListado)
     End Sub
 
     Private Sub TSB_Cerrar_Click(sender As Object, e As EventArgs) Handles TSB_Cerrar.Click
         Me.Close()
-    End Sub
-
-    Private Sub FGrDatos_FormClosing(sender As Object, e As WF.FormClosingEventArgs) Handles Me.FormClosing
-        If Grid.ReadOnly OrElse _ds Is Nothing Then Return
-        Grid.EndEdit()
-        If Not _ds.HasChanges Then Return
-        Select Case MsgBox("¿Grabar los cambios?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question)
-            Case MsgBoxResult.Yes
-                If Not Grabar() Then e.Cancel = True
-            Case MsgBoxResult.Cancel
-                e.Cancel = True
-        End Select
     End Sub
 End Class
 End Namespace
