@@ -2,8 +2,7 @@ Imports System.IO
 Imports System.Text
 Imports WF = System.Windows.Forms
 
-Namespace SW
-Partial Public Class Form
+Namespace SW.Form
     Partial Public Class Control
         ''' <summary>
         ''' List views in details mode: filling from a table with formats and totals, the chosen
@@ -358,5 +357,4 @@ Partial Public Class Form
             End Function
         End Class
     End Class
-End Class
 End Namespace

@@ -2,8 +2,7 @@ Imports System.Globalization
 Imports System.Reflection
 Imports WF = System.Windows.Forms
 
-Namespace SW
-Partial Public Class Form
+Namespace SW.Form
     ''' <summary>Helpers for the controls of a window.</summary>
     Partial Public Class Control
 
@@ -303,5 +302,4 @@ Partial Public Class Form
 #End Region
 
     End Class
-End Class
 End Namespace

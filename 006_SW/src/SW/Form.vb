@@ -2,13 +2,10 @@ Imports System.IO
 Imports System.Reflection
 Imports WF = System.Windows.Forms
 
-Namespace SW
-''' <summary>
-''' Window helpers: keyboard events of the edit forms, control helpers (lists, dates, combos,
-''' menus), the saved position of each window, the MDI children and printing a window.
-''' </summary>
-Partial Public Class Form
-
+Namespace SW.Form
+' Window helpers (a namespace, so that files importing SW and System.Windows.Forms still
+' read Form as the window type): keyboard events of the edit forms, control helpers, the
+' saved position of each window, the MDI children and printing a window.
 #Region "Eventos"
     ''' <summary>
     ''' Keyboard behaviour of the edit forms. The shared members work on one control or key
@@ -182,12 +179,14 @@ Partial Public Class Form
         End Sub
     End Class
 
-    Public Shared Sub ColocarEventosSeleccionarF12(ctrl As WF.Control)
+''' <summary>Functions on a whole window, called as SW.Form.X.</summary>
+Public Module Ventana
+    Public Sub ColocarEventosSeleccionarF12(ctrl As WF.Control)
         __Eventos.ColocarEventosSeleccionarF12(ctrl)
     End Sub
 
     ''' <summary>Handle of the innermost control of this program under the screen point (0 when none).</summary>
-    Public Shared Function WindowFromPoint(punto As Point) As Integer
+    Public Function WindowFromPoint(punto As Point) As Integer
         For Each f As WF.Form In WF.Application.OpenForms
             If Not f.Visible OrElse Not f.Bounds.Contains(punto) Then Continue For
             Dim c As WF.Control = f
@@ -202,10 +201,11 @@ Partial Public Class Form
     End Function
 
     ''' <summary>Text of the control (of this program) with that handle; "" when there is none.</summary>
-    Public Shared Function TextoVentana(handle As Integer) As String
+    Public Function TextoVentana(handle As Integer) As String
         Dim c = WF.Control.FromHandle(New IntPtr(handle))
         Return If(c Is Nothing, "", c.Text)
     End Function
+End Module
 #End Region
 
 #Region "Posicion"
@@ -331,11 +331,12 @@ Partial Public Class Form
 #End Region
 
 #Region "Menu del sistema e impresion"
+Partial Public Module Ventana
     ''' <summary>
     ''' Adds "Restablecer posición" to the window's context menu: it forgets the saved place and
     ''' centres the window.
     ''' </summary>
-    Public Shared Sub AmpliarSystemMenu(f As WF.Form)
+    Public Sub AmpliarSystemMenu(f As WF.Form)
         If f.ContextMenuStrip Is Nothing Then f.ContextMenuStrip = New WF.ContextMenuStrip
         If f.ContextMenuStrip.Items.ContainsKey("SW_RestablecerPosicion") Then Return
         Dim it = New WF.ToolStripMenuItem("Restablecer posición")
@@ -352,6 +353,34 @@ Partial Public Class Form
                              End Sub
         f.ContextMenuStrip.Items.Add(it)
     End Sub
+
+    ''' <summary>Prints an image of the window on the default printer (asking first with preguntar).</summary>
+    Public Function Imprimir(f As WF.Form, Optional preguntar As Boolean = True) As Boolean
+        Try
+            Dim bmp As New Bitmap(f.Width, f.Height)
+            f.DrawToBitmap(bmp, New Rectangle(0, 0, f.Width, f.Height))
+            Dim doc As New Drawing.Printing.PrintDocument
+            doc.DocumentName = f.Text
+            AddHandler doc.PrintPage, Sub(s, e)
+                                          Dim r = e.MarginBounds
+                                          Dim k = Math.Min(r.Width / bmp.Width, r.Height / bmp.Height)
+                                          If k > 1 Then k = 1
+                                          e.Graphics.DrawImage(bmp, r.Left, r.Top, CSng(bmp.Width * k), CSng(bmp.Height * k))
+                                      End Sub
+            If preguntar Then
+                Using d As New WF.PrintDialog
+                    d.Document = doc
+                    If d.ShowDialog <> WF.DialogResult.OK Then Return False
+                End Using
+            End If
+            doc.Print()
+            Return True
+        Catch ex As Exception
+            Util.MostrarError(ex)
+            Return False
+        End Try
+    End Function
+End Module
 
     ''' <summary>
     ''' One more entry of a window's menu. The window shell of this system has no system menu,
@@ -384,33 +413,6 @@ Partial Public Class Form
         End Sub
     End Class
 
-    ''' <summary>Prints an image of the window on the default printer (asking first with preguntar).</summary>
-    Public Shared Function Imprimir(f As WF.Form, Optional preguntar As Boolean = True) As Boolean
-        Try
-            Dim bmp As New Bitmap(f.Width, f.Height)
-            f.DrawToBitmap(bmp, New Rectangle(0, 0, f.Width, f.Height))
-            Dim doc As New Drawing.Printing.PrintDocument
-            doc.DocumentName = f.Text
-            AddHandler doc.PrintPage, Sub(s, e)
-                                          Dim r = e.MarginBounds
-                                          Dim k = Math.Min(r.Width / bmp.Width, r.Height / bmp.Height)
-                                          If k > 1 Then k = 1
-                                          e.Graphics.DrawImage(bmp, r.Left, r.Top, CSng(bmp.Width * k), CSng(bmp.Height * k))
-                                      End Sub
-            If preguntar Then
-                Using d As New WF.PrintDialog
-                    d.Document = doc
-                    If d.ShowDialog <> WF.DialogResult.OK Then Return False
-                End Using
-            End If
-            doc.Print()
-            Return True
-        Catch ex As Exception
-            Util.MostrarError(ex)
-            Return False
-        End Try
-    End Function
 #End Region
 
-End Class
 End Namespace

@@ -2,15 +2,18 @@ Imports System.IO
 Imports System.IO.Ports
 Imports WF = System.Windows.Forms
 
-Namespace SW
-''' <summary>Running files and programs, the clipboard, serial ports and user inactivity.</summary>
-Public Class Sistema
+Namespace SW.Sistema
+''' <summary>
+''' Running files and programs, the clipboard and user inactivity (SW.Sistema is a namespace, so
+''' that files importing SW and SL read Sistema as SL.Sistema).
+''' </summary>
+Public Module Funciones
 
     ''' <summary>
     ''' Opens a file, program or web address with its associated program. False when it could not
     ''' be started (the error is shown). The window style and verb apply where the shell supports them.
     ''' </summary>
-    Public Shared Function EjecutarArchivo(archivo As String, Optional argumentos As String = "", Optional carpeta As String = "",
+    Public Function EjecutarArchivo(archivo As String, Optional argumentos As String = "", Optional carpeta As String = "",
                                            Optional estilo As ProcessWindowStyle = ProcessWindowStyle.Normal,
                                            Optional verbo As String = "open", Optional esperarMs As Integer = 0) As Boolean
         Try
@@ -34,7 +37,7 @@ Public Class Sistema
     End Function
 
     ''' <summary>Runs a .NET program in this process (in its own application domain) and waits for it.</summary>
-    Public Shared Function EjecutarArchivoNet(archivo As String, Optional argumentos As String() = Nothing) As Boolean
+    Public Function EjecutarArchivoNet(archivo As String, Optional argumentos As String() = Nothing) As Boolean
         Try
             Dim d = AppDomain.CreateDomain(Path.GetFileNameWithoutExtension(archivo))
             Try
@@ -50,7 +53,7 @@ Public Class Sistema
     End Function
 
     ''' <summary>Puts the text on the clipboard; False when the clipboard is not available.</summary>
-    Public Shared Function CopiarTexto(texto As String) As Boolean
+    Public Function CopiarTexto(texto As String) As Boolean
         Try
             If String.IsNullOrEmpty(texto) Then
                 WF.Clipboard.Clear()
@@ -64,7 +67,7 @@ Public Class Sistema
     End Function
 
     ''' <summary>Text on the clipboard ("" when there is none).</summary>
-    Public Shared Function PegarTexto() As String
+    Public Function PegarTexto() As String
         Try
             If WF.Clipboard.ContainsText Then Return WF.Clipboard.GetText
         Catch ex As Exception
@@ -73,15 +76,15 @@ Public Class Sistema
     End Function
 
     ''' <summary>The user's data folder of this program for this version.</summary>
-    Public Shared Function CarpetaDatosUsuarioConVersion() As String
+    Public Function CarpetaDatosUsuarioConVersion() As String
         Return SL.Sistema.Carpeta.datosUsuario(True)
     End Function
 
-    Private Shared _ultimaActividad As Date = Now
-    Private Shared _filtro As FiltroActividad
+    Private _ultimaActividad As Date = Now
+    Private _filtro As FiltroActividad
 
     ''' <summary>Seconds since the user last pressed a key or moved the mouse in this program.</summary>
-    Public Shared Function SegundosInactividad() As Integer
+    Public Function SegundosInactividad() As Integer
         If _filtro Is Nothing Then
             _filtro = New FiltroActividad
             WF.Application.AddMessageFilter(_filtro)
@@ -98,161 +101,118 @@ Public Class Sistema
         End Function
     End Class
 
-    ''' <summary>Serial ports: one exchange (open, send, read the answer, close) and the port list.</summary>
-    Public Class PuertosSerie
-        ''' <summary>"COM3" for 3 or "3"; a name is kept as given.</summary>
-        Friend Shared Function NombrePuerto(puerto As Object) As String
-            Dim s = Convert.ToString(puerto).Trim
-            If IsNumeric(s) Then Return "COM" & s
-            Return s
+End Module
+
+''' <summary>Serial ports: one exchange (open, send, read the answer, close) and the port list.</summary>
+Public Class PuertosSerie
+    ''' <summary>"COM3" for 3 or "3"; a name is kept as given.</summary>
+    Friend Shared Function NombrePuerto(puerto As Object) As String
+        Dim s = Convert.ToString(puerto).Trim
+        If IsNumeric(s) Then Return "COM" & s
+        Return s
+    End Function
+
+    ''' <summary>Fills the combo with the serial ports of this computer.</summary>
+    Public Shared Function RellenaComboPuertosDisponibles(combo As WF.ComboBox) As Boolean
+        combo.Items.Clear()
+        For Each p In SerialPort.GetPortNames.OrderBy(Function(x) x)
+            combo.Items.Add(p)
+        Next
+        If combo.Items.Count > 0 Then combo.SelectedIndex = 0
+        Return combo.Items.Count > 0
+    End Function
+
+    ''' <summary>
+    ''' Sends mensaje (character codes written "@&lt;n&gt;" are sent as that byte) through the
+    ''' port with configuracion "speed,data bits,parity,stop bits" (e.g. "9600,8,N,1"); with
+    ''' esperarRespuesta reads until no more data arrives or the timeout ends. The exchange is
+    ''' logged in the temporary folder with grabarLog and shown on controlInfo.
+    ''' </summary>
+    Public Shared Function Enviar(puerto As Object, configuracion As String, mensaje As String, esperarRespuesta As Boolean,
+                                  Optional ByRef respuesta As String = "", Optional msTimeout As Integer = 10000,
+                                  Optional grabarLog As Boolean = False, Optional controlInfo As WF.Control = Nothing,
+                                  Optional usarRs232 As Boolean = False, Optional log As Object = Nothing) As Boolean
+        respuesta = ""
+        Try
+            Using sp As New PuertoRs232(NombrePuerto(puerto), configuracion)
+                If controlInfo IsNot Nothing Then controlInfo.Text = "Enviando a " & sp.Puerto.PortName : controlInfo.Refresh()
+                Dim datos = StrExtensiones.STR_ReemplazaCodigosAscii(mensaje, "@<", ">")
+                sp.Escribir(datos)
+                If grabarLog Then SL.Sistema.Archivo.GrabarTexto(Path.Combine(Path.GetTempPath, "PuertoSerie.log"), Format(Now, "G") & " -> " & sp.Puerto.PortName & ": " & mensaje, True)
+                If esperarRespuesta Then
+                    If controlInfo IsNot Nothing Then controlInfo.Text = "Esperando respuesta" : controlInfo.Refresh()
+                    respuesta = sp.Leer(If(msTimeout <= 0, 10000, msTimeout))
+                    If grabarLog Then SL.Sistema.Archivo.GrabarTexto(Path.Combine(Path.GetTempPath, "PuertoSerie.log"), Format(Now, "G") & " <- " & respuesta, True)
+                    Return respuesta <> ""
+                End If
+                Return True
+            End Using
+        Catch ex As Exception
+            respuesta = ex.Message
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>An open serial port with the configuration text "speed,data bits,parity,stop bits".</summary>
+    Public Class PuertoRs232
+        Implements IDisposable
+        Public ReadOnly Property Puerto As SerialPort
+
+        Public Sub New(nombre As String, Optional configuracion As String = "9600,8,N,1")
+            Puerto = New SerialPort(NombrePuerto(nombre))
+            Dim c = If(configuracion, "").Split(New Char() {","c, ";"c})
+            If c.Length > 0 AndAlso IsNumeric(c(0)) Then Puerto.BaudRate = CInt(c(0))
+            If c.Length > 1 AndAlso IsNumeric(c(1)) Then Puerto.DataBits = CInt(c(1))
+            If c.Length > 2 AndAlso c(2).Trim <> "" Then
+                Select Case c(2).Trim.ToUpper()(0)
+                    Case "E"c, "P"c : Puerto.Parity = Parity.Even
+                    Case "O"c, "I"c : Puerto.Parity = Parity.Odd
+                    Case "M"c : Puerto.Parity = Parity.Mark
+                    Case "S"c : Puerto.Parity = Parity.Space
+                    Case Else : Puerto.Parity = Parity.None
+                End Select
+            End If
+            If c.Length > 3 AndAlso IsNumeric(c(3)) Then Puerto.StopBits = If(CDbl(c(3)) >= 2, StopBits.Two, If(CDbl(c(3)) = 1.5, StopBits.OnePointFive, StopBits.One))
+            Puerto.Encoding = Text.Encoding.GetEncoding(28591)
+            Puerto.Open()
+        End Sub
+
+        Public Sub Escribir(datos As String)
+            Puerto.Write(datos)
+        End Sub
+
+        ''' <summary>Reads what arrives until 200 ms pass without data or the timeout ends.</summary>
+        Public Function Leer(msTimeout As Integer) As String
+            Dim sb As New Text.StringBuilder
+            Dim fin = Now.AddMilliseconds(msTimeout)
+            Dim ultimo = Now
+            While Now < fin
+                If Puerto.BytesToRead > 0 Then
+                    sb.Append(Puerto.ReadExisting)
+                    ultimo = Now
+                ElseIf sb.Length > 0 AndAlso (Now - ultimo).TotalMilliseconds > 200 Then
+                    Exit While
+                Else
+                    Threading.Thread.Sleep(10)
+                End If
+            End While
+            Return sb.ToString
         End Function
 
-        ''' <summary>Fills the combo with the serial ports of this computer.</summary>
-        Public Shared Function RellenaComboPuertosDisponibles(combo As WF.ComboBox) As Boolean
-            combo.Items.Clear()
-            For Each p In SerialPort.GetPortNames.OrderBy(Function(x) x)
-                combo.Items.Add(p)
-            Next
-            If combo.Items.Count > 0 Then combo.SelectedIndex = 0
-            Return combo.Items.Count > 0
-        End Function
-
-        ''' <summary>
-        ''' Sends mensaje (character codes written "@&lt;n&gt;" are sent as that byte) through the
-        ''' port with configuracion "speed,data bits,parity,stop bits" (e.g. "9600,8,N,1"); with
-        ''' esperarRespuesta reads until no more data arrives or the timeout ends. The exchange is
-        ''' logged in the temporary folder with grabarLog and shown on controlInfo.
-        ''' </summary>
-        Public Shared Function Enviar(puerto As Object, configuracion As String, mensaje As String, esperarRespuesta As Boolean,
-                                      Optional ByRef respuesta As String = "", Optional msTimeout As Integer = 10000,
-                                      Optional grabarLog As Boolean = False, Optional controlInfo As WF.Control = Nothing,
-                                      Optional usarRs232 As Boolean = False, Optional log As Object = Nothing) As Boolean
-            respuesta = ""
+        ''' <summary>True when the device answers "OK" to the modem command "AT".</summary>
+        Public Function EsUnModem() As Boolean
             Try
-                Using sp As New PuertoRs232(NombrePuerto(puerto), configuracion)
-                    If controlInfo IsNot Nothing Then controlInfo.Text = "Enviando a " & sp.Puerto.PortName : controlInfo.Refresh()
-                    Dim datos = StrExtensiones.STR_ReemplazaCodigosAscii(mensaje, "@<", ">")
-                    sp.Escribir(datos)
-                    If grabarLog Then SL.Sistema.Archivo.GrabarTexto(Path.Combine(Path.GetTempPath, "PuertoSerie.log"), Format(Now, "G") & " -> " & sp.Puerto.PortName & ": " & mensaje, True)
-                    If esperarRespuesta Then
-                        If controlInfo IsNot Nothing Then controlInfo.Text = "Esperando respuesta" : controlInfo.Refresh()
-                        respuesta = sp.Leer(If(msTimeout <= 0, 10000, msTimeout))
-                        If grabarLog Then SL.Sistema.Archivo.GrabarTexto(Path.Combine(Path.GetTempPath, "PuertoSerie.log"), Format(Now, "G") & " <- " & respuesta, True)
-                        Return respuesta <> ""
-                    End If
-                    Return True
-                End Using
+                Puerto.Write("AT" & vbCr)
+                Return Leer(1000).Contains("OK")
             Catch ex As Exception
-                respuesta = ex.Message
                 Return False
             End Try
         End Function
 
-        ''' <summary>An open serial port with the configuration text "speed,data bits,parity,stop bits".</summary>
-        Public Class PuertoRs232
-            Implements IDisposable
-            Public ReadOnly Property Puerto As SerialPort
-
-            Public Sub New(nombre As String, Optional configuracion As String = "9600,8,N,1")
-                Puerto = New SerialPort(NombrePuerto(nombre))
-                Dim c = If(configuracion, "").Split(New Char() {","c, ";"c})
-                If c.Length > 0 AndAlso IsNumeric(c(0)) Then Puerto.BaudRate = CInt(c(0))
-                If c.Length > 1 AndAlso IsNumeric(c(1)) Then Puerto.DataBits = CInt(c(1))
-                If c.Length > 2 AndAlso c(2).Trim <> "" Then
-                    Select Case c(2).Trim.ToUpper()(0)
-                        Case "E"c, "P"c : Puerto.Parity = Parity.Even
-                        Case "O"c, "I"c : Puerto.Parity = Parity.Odd
-                        Case "M"c : Puerto.Parity = Parity.Mark
-                        Case "S"c : Puerto.Parity = Parity.Space
-                        Case Else : Puerto.Parity = Parity.None
-                    End Select
-                End If
-                If c.Length > 3 AndAlso IsNumeric(c(3)) Then Puerto.StopBits = If(CDbl(c(3)) >= 2, StopBits.Two, If(CDbl(c(3)) = 1.5, StopBits.OnePointFive, StopBits.One))
-                Puerto.Encoding = Text.Encoding.GetEncoding(28591)
-                Puerto.Open()
-            End Sub
-
-            Public Sub Escribir(datos As String)
-                Puerto.Write(datos)
-            End Sub
-
-            ''' <summary>Reads what arrives until 200 ms pass without data or the timeout ends.</summary>
-            Public Function Leer(msTimeout As Integer) As String
-                Dim sb As New Text.StringBuilder
-                Dim fin = Now.AddMilliseconds(msTimeout)
-                Dim ultimo = Now
-                While Now < fin
-                    If Puerto.BytesToRead > 0 Then
-                        sb.Append(Puerto.ReadExisting)
-                        ultimo = Now
-                    ElseIf sb.Length > 0 AndAlso (Now - ultimo).TotalMilliseconds > 200 Then
-                        Exit While
-                    Else
-                        Threading.Thread.Sleep(10)
-                    End If
-                End While
-                Return sb.ToString
-            End Function
-
-            ''' <summary>True when the device answers "OK" to the modem command "AT".</summary>
-            Public Function EsUnModem() As Boolean
-                Try
-                    Puerto.Write("AT" & vbCr)
-                    Return Leer(1000).Contains("OK")
-                Catch ex As Exception
-                    Return False
-                End Try
-            End Function
-
-            Public Sub Dispose() Implements IDisposable.Dispose
-                If Puerto.IsOpen Then Puerto.Close()
-                Puerto.Dispose()
-            End Sub
-        End Class
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Puerto.IsOpen Then Puerto.Close()
+            Puerto.Dispose()
+        End Sub
     End Class
-End Class
-
-''' <summary>Common text constants.</summary>
-Public Class Parametro
-    ''' <summary>The line break used in messages.</summary>
-    Public Shared ReadOnly Property PonSaltoLinea As String
-        Get
-            Return vbCrLf
-        End Get
-    End Property
-End Class
-
-''' <summary>Opens the usual desktop programs.</summary>
-Public Class App
-    Private Shared Function Abrir(ParamArray candidatos As String()) As Boolean
-        For Each c In candidatos
-            Try
-                Dim partes = c.Split(New Char() {" "c}, 2)
-                Process.Start(partes(0), If(partes.Length > 1, partes(1), ""))
-                Return True
-            Catch ex As Exception
-            End Try
-        Next
-        Return False
-    End Function
-
-    Public Shared Function AbrirCalculadora() As Boolean
-        Return Abrir("calc.exe", "gnome-calculator", "xcalc")
-    End Function
-
-    Public Shared Function AbrirNavegador(Optional direccion As String = "about:blank") As Boolean
-        Return Sistema.EjecutarArchivo(direccion)
-    End Function
-
-    Public Shared Function AbrirServicios() As Boolean
-        Return Abrir("services.msc", "systemctl list-units --type=service")
-    End Function
-
-    ''' <summary>Opens the text file in the editor; with crearSiNoExiste an empty one is made first.</summary>
-    Public Shared Function AbrirBlocNotas(Optional archivo As String = "", Optional crearSiNoExiste As Boolean = False, Optional linea As Integer = -1) As Boolean
-        If archivo <> "" AndAlso crearSiNoExiste AndAlso Not File.Exists(archivo) Then File.WriteAllText(archivo, "")
-        Dim a = If(archivo = "", "", """" & archivo & """")
-        Return Abrir(("notepad.exe " & a).Trim, ("gedit " & a).Trim, ("xdg-open " & a).Trim)
-    End Function
 End Class
 End Namespace
