@@ -282,6 +282,19 @@ Namespace SL
             End Try
         End Function
 
+        ''' <summary>Runs a statement and tells whether it ran without error (DDL gives no row count on every provider).</summary>
+        Friend Function EjecutarSinError(sql As String) As Boolean
+            Try
+                Using cmd As DbCommand = NuevoComando(sql)
+                    cmd.ExecuteNonQuery()
+                End Using
+                Return True
+            Catch ex As Exception
+                Trace.WriteLine("__DB " & _nombre & ": " & ex.Message & vbCrLf & sql)
+                Return False
+            End Try
+        End Function
+
         ''' <summary>Fills a table from a query; with a DataSet, into its table of that name. Nothing on error.</summary>
         Public Function DataTable(sql As String, Optional ds As DataSet = Nothing, Optional nombreTabla As String = "Table", Optional mostrarError As Boolean = True) As DataTable
             Try
