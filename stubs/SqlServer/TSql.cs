@@ -46,7 +46,7 @@ namespace SqlServerStandIn
             "NOLOCK","READUNCOMMITTED","UPDLOCK","ROWLOCK","PAGLOCK","TABLOCK","TABLOCKX","HOLDLOCK","READPAST","XLOCK","NOWAIT",
             "SERIALIZABLE","READCOMMITTED","REPEATABLEREAD","INDEX","FORCESEEK" };
         static readonly HashSet<string> Unsupported = new HashSet<string>(StringComparer.OrdinalIgnoreCase) {
-            "STR","REPLICATE","SPACE","STUFF","PATINDEX","OBJECT_ID","SUSER_SNAME","HOST_NAME","APP_NAME","STRING_AGG","STRING_SPLIT",
+            "STR","REPLICATE","SPACE","STUFF","PATINDEX","OBJECT_ID","STRING_AGG","STRING_SPLIT",
             "TRY_CONVERT","TRY_CAST","PARSE","CHOOSE","EOMONTH","DATEFROMPARTS","DATENAME","OPENQUERY","OPENROWSET","PIVOT","UNPIVOT","APPLY" };
 
         /// <summary>{translated SQL, "D" when it changes the schema, databases to attach separated by ';'}.</summary>
@@ -359,6 +359,9 @@ namespace SqlServerStandIn
                 case "SCOPE_IDENTITY": case "IDENT_CURRENT": return Raw("last_insert_rowid()", 'N');
                 case "NEWID": return Raw("lower(hex(randomblob(16)))", 'T');
                 case "DB_NAME": return Raw("'" + _c.Database.Replace("'", "''") + "'", 'T');
+                case "HOST_NAME": return Raw("'" + Environment.MachineName.Replace("'", "''") + "'", 'T');
+                case "SUSER_SNAME": case "SUSER_NAME": case "USER_NAME": return Raw("'" + Environment.UserName.Replace("'", "''") + "'", 'T');
+                case "APP_NAME": return Raw("''", 'T');
                 case "ROUND":
                     if (a.Count > 2) throw NS("ROUND with a function argument");
                     return null;
@@ -528,6 +531,7 @@ namespace SqlServerStandIn
                 if (at == 'D' && t != 'D') acc = "DATEADD('day'," + (minus ? "-(" + s + ")" : s) + "," + acc + ")";
                 else if (at != 'D' && t == 'D' && !minus) { acc = "DATEADD('day'," + acc + "," + s + ")"; at = 'D'; }
                 else if (at == 'D' && t == 'D' && !minus) acc = "TSQL_DATESUM(" + acc + "," + s + ")";
+                else if (at == 'D' && t == 'D') { acc = "(julianday(" + acc + ")-julianday(" + s + "))"; at = 'N'; }
                 else if (at == 'D') throw NS("datetime - datetime");
                 else acc = acc + ops[k].Text + s;
             }
