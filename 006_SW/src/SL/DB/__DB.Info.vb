@@ -232,6 +232,7 @@ Namespace SL
                 Public maestroCampoId As String
                 Public maestroCampoCodigo As String
                 Public maestroCampoDescripcion As String
+                Public maestroFiltro As String
             End Structure
 
             Public Function evdebexCampo(campo As String, titulo As String, descripcion As String, dataType As String,

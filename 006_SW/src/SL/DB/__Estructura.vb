@@ -76,11 +76,11 @@ Namespace SL
 
             ''' <summary>Declares a column; the arguments after the type are optional.</summary>
             Public Function IncrementarCampos(tipoConexion As __DB.TiposConexion, campo As String, tipo As String, Optional longitud As Integer = 0, Optional precision As Integer = 0,
-                                              Optional escala As Integer = 0, Optional esClave As Boolean = False, Optional valorDefecto As String = "",
+                                              Optional decimales As Integer = 0, Optional clave As Boolean = False, Optional valorDefecto As String = "",
                                               Optional admiteNulos As Boolean = True, Optional autoIncremento As Boolean = False, Optional unico As Boolean = False,
                                               Optional maestroTabla As String = "", Optional maestroCampoCodigo As String = "", Optional maestroCampoDescripcion As String = "") As EstructuraCampo
-                Dim c As New EstructuraCampo With {.TipoConexion = tipoConexion, .Campo = campo, .Tipo = tipo, .Longitud = longitud, .Precision = precision, .Escala = escala,
-                    .EsClave = esClave, .ValorDefecto = If(valorDefecto, ""), .AdmiteNulos = admiteNulos, .AutoIncremento = autoIncremento, .Unico = unico,
+                Dim c As New EstructuraCampo With {.TipoConexion = tipoConexion, .Campo = campo, .Tipo = tipo, .Longitud = longitud, .Precision = precision, .Escala = decimales,
+                    .EsClave = clave, .ValorDefecto = If(valorDefecto, ""), .AdmiteNulos = admiteNulos, .AutoIncremento = autoIncremento, .Unico = unico,
                     .MaestroTabla = maestroTabla, .MaestroCampoCodigo = maestroCampoCodigo, .MaestroCampoDescripcion = maestroCampoDescripcion}
                 Campos.Add(c)
                 Return c
