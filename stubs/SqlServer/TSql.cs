@@ -228,6 +228,7 @@ namespace SqlServerStandIn
                     break;
                 case "INSERT":
                     if (!st[Next(st, 0)].Is("INTO")) st.Insert(1, new N(K.Raw, " INTO"));
+                    InsertDates(st);
                     break;
                 case "UPDATE": return new[] { Update(st) };
                 case "DELETE": return new[] { Delete(st) };
@@ -276,6 +277,7 @@ namespace SqlServerStandIn
             RemoveHints(l);
             Functions(l);
             Top(l);
+            DateLiterals(l);
             Chains(l, false);
             Chains(l, true);
         }
@@ -442,6 +444,52 @@ namespace SqlServerStandIn
                     l.Insert(i, Raw("SELECT * FROM (" + body + " LIMIT " + count + ") "));
                 }
                 else l.Insert(end, Raw(" LIMIT " + count));
+            }
+        }
+
+        // ---------------------------------------------------------------- text dates
+        /// <summary>A text literal compared with a date column (=, &lt;, BETWEEN ...) is written in the stored form, as SQL Server converts it.</summary>
+        void DateLiterals(List<N> l)
+        {
+            var at = Atoms(l, false);
+            for (int k = 1; k + 1 < at.Count; k++)
+            {
+                var n = l[at[k][0]];
+                if (at[k][0] == at[k][1] && n.Kind == K.Op && Compare.Contains(n.Text)) { DateLiteral(l, at[k + 1], at[k - 1]); DateLiteral(l, at[k - 1], at[k + 1]); }
+                else if (n.Is("BETWEEN") && k + 3 < at.Count) { DateLiteral(l, at[k + 1], at[k - 1]); DateLiteral(l, at[k + 3], at[k - 1]); }
+            }
+        }
+
+        void DateLiteral(List<N> l, int[] lit, int[] col)
+        {
+            if (lit[0] != lit[1] || col[0] != col[1] || l[lit[0]].Kind != K.Str || l[col[0]].Kind != K.Word) return;
+            var c = l[col[0]];
+            if ((c.Parts == null && Keywords.Contains(c.Text)) || _c.ColumnKind(c.Last, _tables) != 'D') return;
+            var t = l[lit[0]].Text;
+            var d = SqlServerStandIn.Functions.ToDate(t.Substring(1, t.Length - 2).Replace("''", "'"));
+            if (d != null) l[lit[0]] = Raw("'" + SqlServerStandIn.Functions.Text(d.Value) + "'", 'D');
+        }
+
+        /// <summary>INSERT INTO t (cols) VALUES (...): text literals going into date columns in the stored form.</summary>
+        void InsertDates(List<N> st)
+        {
+            int cols = st.FindIndex(n => n.Kind == K.Group);
+            int values = Find(st, 0, "VALUES");
+            if (cols < 0 || values < cols) return;
+            var names = Args(st[cols]).Select(a => a.Count == 1 && a[0].Kind == K.Word ? a[0] : null).ToList();
+            for (int i = values + 1; i < st.Count; i++)
+            {
+                if (st[i].Kind != K.Group) continue;
+                var vals = Split(st[i].Items, K.Comma);
+                for (int k = 0; k < vals.Count && k < names.Count; k++)
+                {
+                    var v = vals[k];
+                    int j = v.FindIndex(n => n.Kind != K.Ws);
+                    if (names[k] == null || j < 0 || v.Count(n => n.Kind != K.Ws) != 1) continue;
+                    var tmp = new List<N> { v[j], names[k] };
+                    DateLiteral(tmp, new[] { 0, 0 }, new[] { 1, 1 });
+                    if (tmp[0] != v[j]) st[i].Items[st[i].Items.IndexOf(v[j])] = tmp[0];
+                }
             }
         }
 
