@@ -375,7 +375,7 @@ Partial Public Class __Core
                         ' A result of 0 means an error. Nuevo turns it into an exception.
                         Return 0
                     End Function
-                    Public Function Nuevo(idPartida As Integer, ByRef linea As Integer, campos() As String, valores() As Object) As Boolean
+                    Public Overloads Function Nuevo(idPartida As Integer, ByRef linea As Integer, campos() As String, valores() As Object) As Boolean
                         ' A linea of 0 or below asks for the next free number. Because linea is
                         ' ByRef, the number chosen is passed back to the caller.
                         If linea <= 0 Then linea = DimeNumeroNuevaLinea(idPartida)
@@ -397,7 +397,7 @@ Partial Public Class __Core
                         End Try
                         Return DialogResult.Cancel
                     End Function
-                    Public Function Actualizar(idPartida As Integer, linea As Integer, campos() As String, valores() As Object) As Boolean
+                    Public Overloads Function Actualizar(idPartida As Integer, linea As Integer, campos() As String, valores() As Object) As Boolean
                         ' Lines are addressed by the composite key of batch Id and line number.
                         Dim WHERE As String = "Id=" & idPartida.ToString & " AND Linea=" & linea.ToString
                         Return _core.dbE.Actualizar("MV_PartidasLin", WHERE, campos, valores, Nothing, "", False, 0)

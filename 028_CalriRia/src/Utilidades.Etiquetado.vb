@@ -12,7 +12,6 @@ Partial Public Class __Core
             ''' {Prefijo:Campo} placeholders with database values. The Ultimo_ fields cache state
             ''' between calls on the same instance.
             ''' </summary>
-            Private _core As __Core
 
             Private Ultimo_CharSaltoLineaEti As String
             Private Ultimo_UsaCharSaltoLineaEti As Boolean

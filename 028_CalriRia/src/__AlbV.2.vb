@@ -7,8 +7,6 @@ Partial Public Class __Core
             Partial Public Class __AlbV
                 Inherits NorsaNia.__Maestro
 
-                Public ReadOnly Property LineasCalculadas As NorsaNia.__Maestro
-                Public ReadOnly Property Lineas As __LineasAlbV
 
                 Public Function ExisteAlbV(ByVal CodTercero As String, ByVal CodCentro As String, ByVal TipoTercero As String, ByVal FechaEntrega As Date, Optional ByRef CodPedido As String = "") As Boolean
                     Try

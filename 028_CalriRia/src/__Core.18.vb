@@ -11,7 +11,6 @@ Partial Public Class __Core
 
         Partial Public Class __EDI
 
-            Private Property _EdiRecAdvCan As __Maestro
             Public ReadOnly Property RecAdvCan As __Maestro
                 Get
                     ' Each master is built on first access and reused by this __EDI instance

@@ -139,11 +139,6 @@ Partial Public Class __Core
         Partial Public Class __ProduccionElementos : Inherits NorsaNia.__Maestro
             Public Property GuardarElementosBorrados As Boolean = True
             Private _elementosProcesados As __ElementosProcesados
-            Public Enum Estados
-                Fresco
-                Congelado
-                Otro
-            End Enum
             Public Function DimeEstado(estado As String) As Estados
                 ' Matching ignores case; anything other than F/FRESCO or C/CONGELADO, including
                 ' "", is Otro.

@@ -51,7 +51,6 @@ Partial Public Class __Core
             End Get
         End Property
 
-        Private Property _Dashboards As ZalsaNia.__Dashboard
         Public ReadOnly Property Dashboards As ZalsaNia.__Dashboard
             Get
                 ' Built from the core connection at first access, so later connection changes are
