@@ -68,7 +68,7 @@ Partial Public Class FAlbVEditar
             ' The tariff list is opened only when the header has a tariff. Otherwise the user is
             ' told none is assigned.
             If tarifa <> "" Then
-                _core.Utilidades.IniciarStrTrazabilidad("INCIAR:TARIFAS:LISTA:" & tarifa)
+                _core.Utilidades.IniciarStrTrazabilidad("INICIAR:TARIFAS:LISTA:" & tarifa)
             Else
                 MsgBox("NO HAY TARIFA ASIGNADA")
             End If

@@ -115,7 +115,7 @@ Partial Public Class FrmOpMercanciaColgada
 			Exit Sub
 		End If
 	End Sub
-	Private Sub ChDirectoT_CheckedChanged(sender As System.Object, e As System.EventArgs)
+	Private Sub ChDirectoT_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ChDirectoT.CheckedChanged
 		Try
 			BIds.Visible = ChDirectoT.Checked
 
@@ -409,7 +409,7 @@ Partial Public Class FrmOpMercanciaColgada
 			End If
 		End Try
 	End Function
-	Private Sub TId_DoubleClick(sender As System.Object, e As System.EventArgs)
+	Private Sub TId_DoubleClick(sender As System.Object, e As System.EventArgs) Handles TId.DoubleClick
 		Try
 			Dim Cuenta As Integer = 0
 			Dim AnteriorId As String = ""

@@ -59,7 +59,7 @@ Partial Public Class FrmOpMercanciaColgada
         End Try
     End Function
 
-    Private Sub TId_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TId_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TId.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F6
@@ -93,7 +93,7 @@ Partial Public Class FrmOpMercanciaColgada
     ''' <summary>
     ''' Repetición última_receptor
     ''' </summary>
-    Private Sub RepetirUltimaRistraDespieceMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RepetirUltimaRistraDespieceMenuItem_Click(sender As Object, e As EventArgs) Handles BRepetirRistra.Click
         Try
 
             ' Repeating needs transformation entry and an earlier ID. The cutting code and label
@@ -143,7 +143,7 @@ Partial Public Class FrmOpMercanciaColgada
         End Try
     End Sub
 
-    Private Sub LFechaMatanza_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub LFechaMatanza_Click(sender As System.Object, e As System.EventArgs) Handles LFechaMatanza.Click
         Try
             Dim NuevaFecha As String = ""
             If SW.Util.MostrarCalendario(NuevaFecha) Then
@@ -154,7 +154,7 @@ Partial Public Class FrmOpMercanciaColgada
         End Try
     End Sub
 
-    Private Sub ChAcumularPesos_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ChAcumularPesos_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ChAcumularEnTaraPesoBrutoAnterior.CheckedChanged
         Try
             ' Salmon marks accumulate mode on the tare. Unchecking restores the net-weight label's
             ' colour.
@@ -321,21 +321,303 @@ Partial Public Class FrmOpMercanciaColgada
         End Try
     End Sub
 
-    Private Sub LLFecha_Click(sender As Object, e As EventArgs)
+    Private Sub LLFecha_Click(sender As Object, e As EventArgs) Handles LLFecha.Click
         Try
             TFecha.PerformClick(TFecha.Properties.Buttons(0))
         Catch
         End Try
     End Sub
 
-    Private Sub LFechaMatanza_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub LFechaMatanza_VisibleChanged(sender As Object, e As EventArgs) Handles LFechaMatanza.VisibleChanged
         ' LId and the slaughter date are never shown together.
         LId.Visible = Not LFechaMatanza.Visible
     End Sub
 
-    Private Sub TId_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TId_TextChanged(sender As Object, e As EventArgs) Handles TId.TextChanged
         ' Any edit of the ID clears the previous result shown in LId.
         LId.Text = ""
     End Sub
+
+
+    ''' <summary>
+    ''' The second argument opens the screen for entry into processing (True) or for shipping
+    ''' carcasses and quarters against an order (False); codPedido_ starts that order.
+    ''' </summary>
+    Public Sub New(core_ As __Core, entradaTransformacion_ As Boolean, codPedido_ As String)
+        InitializeComponent()
+        _core = core_
+        _EntradaTransformacion = entradaTransformacion_
+        _CodPedidoVenta = codPedido_
+    End Sub
+
+    Private Sub FrmOpMercanciaColgada_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+            _ProgramaMatanza = _core.ParametroConfiguracion("ProgramaMatanza").A_Integer
+            _UbicaExpColgado = _core.ParametroConfiguracion("UbicacionExpe")
+            _ImprimirExpeCanales = _core.ParametroConfiguracion("ImprimirExpeCanales").A_Boolean
+            XtraTabPageEntradaTransformacion.PageVisible = _EntradaTransformacion
+            XtraTabPageExpedicion.PageVisible = Not _EntradaTransformacion
+            Dim esPorcino As Boolean = Not _EntradaTransformacion AndAlso _ProgramaMatanza = 1
+            LPorcino.Visible = esPorcino
+            LNCanal.Visible = esPorcino
+            LLNCanal.Visible = esPorcino
+            LFechaMatanza.Visible = esPorcino
+            LLFechaMatanza.Visible = esPorcino
+            LFechaMatanza_VisibleChanged(Nothing, Nothing)
+            TFecha.Text = Format(_core.Fecha, "d")
+            If _EntradaTransformacion Then
+                _TipoEtiqueta = __Core.__Utilidades.__Etiquetado.TiposEtiqueta.Despiece
+            Else
+                _TipoEtiqueta = __Core.__Utilidades.__Etiquetado.TiposEtiqueta.Expedicion
+            End If
+            Visor1.IniciarVisor(_core, __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.CR, False)
+            StrEtiquetado1.Iniciar(_core, _TipoEtiqueta, "", 0)
+            ChDespiece_CheckedChanged(Nothing, Nothing)
+            ChDirectoT_CheckedChanged(Nothing, Nothing)
+            LInfo.Text = ""
+            LProcesando.Visible = False
+            _FormCargado = True
+            If _CodPedidoVenta <> "" Then IniciarPedido(_CodPedidoVenta)
+            TId.Focus()
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub FrmOpMercanciaColgada_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        Select Case e.KeyCode
+            Case Keys.F2 : e.Handled = True : PreguntarPedido()
+            Case Keys.F3 : e.Handled = True : PulsarF3()
+            Case Keys.F4 : e.Handled = True : SeleccionarArticulo()
+            Case Keys.F5 : e.Handled = True : SeleccionarDespiece()
+            Case Keys.F9 : e.Handled = True : BGrabar_Click(BGrabar, EventArgs.Empty)
+            Case Keys.F11 : e.Handled = True : BCerrar_Click(BCerrar, EventArgs.Empty)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Books the scanned ID with the weight on the display: into processing (lot, operator,
+    ''' cutting), or onto the order line; a pig carcass under slaughter program 1 goes through
+    ''' the slaughter table.
+    ''' </summary>
+    Private Sub BGrabar_Click(sender As Object, e As EventArgs) Handles BGrabar.Click
+        Try
+            LProcesando.Visible = True : LProcesando.Refresh()
+            Dim id As String = TId.Text.Trim
+            If id.StartsWith("+") Then id = id.Substring(1)
+            If id = "" Then
+                SW.Util.DarMensaje("¿ID?")
+                TId.Focus()
+                Exit Sub
+            End If
+            If Visor1.PesoNeto <= 0 AndAlso Not SolicitarPesoVisor() Then
+                SW.Util.DarMensaje("¿Peso?")
+                Exit Sub
+            End If
+            Dim pesoNeto As Double = Visor1.PesoNeto
+            Dim uds As Double = Visor1.Logistica.NumBultos
+            Dim ok As Boolean
+            If Not _EntradaTransformacion AndAlso _ProgramaMatanza = 1 Then
+                If LPedido.Text = "" Then SW.Util.DarMensaje("PEDIDO!!") : Exit Sub
+                ok = GrabarDatosPorcino(LPedido.Text, LNumLinea.Text.A_Integer, id)
+            Else
+                Dim codArticulo As String = Visor1.Logistica.CodArticulo
+                If codArticulo = "" AndAlso Not ChTomarArticuloDelId.Checked Then
+                    SW.Util.DarMensaje("¿Artículo?")
+                    Exit Sub
+                End If
+                If codArticulo = "" Then codArticulo = _core.Empresa.ProduccionElementos.DimeCodArticulo(id)
+                If _EntradaTransformacion Then
+                    If LLote.Text = "" AndAlso Not PulsarF3() Then Exit Sub
+                ElseIf LPedido.Text = "" Then
+                    SW.Util.DarMensaje("PEDIDO!!")
+                    Exit Sub
+                End If
+                Dim lote As Long = LLote.Text.A_Integer
+                Dim despiece As String = If(ChDespiece.Checked, LCodDespiece.Text, "")
+                ok = GrabarDatosVacuno(lote, LCodDesh.Text, despiece, LPedido.Text, codArticulo, id, LMarca.Text)
+            End If
+            If ok Then
+                IncrementaTotales(uds, pesoNeto)
+                TId.Text = ""
+            Else
+                TId.Focus()
+                TId.SelectAll()
+            End If
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        Finally
+            LProcesando.Visible = False
+            LInfo.Text = ""
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Drops the weight read for the current ID and waits for the next scan.
+    ''' </summary>
+    Private Sub BCancelarPeso_Click(sender As Object, e As EventArgs) Handles BCancelarPeso.Click
+        Try
+            Visor1.Logistica.PesoBrutoVisor = 0
+            TId.Text = ""
+            LId.Text = ""
+            LInfo.Text = ""
+            TId.Focus()
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BCerrar_Click(sender As Object, e As EventArgs) Handles BCerrar.Click
+        Try
+            TotalizarPesadas()
+            FinalizarImpresion()
+            Visor1.TimerPeso.Enabled = False
+            Close()
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Lot, second lot, operator, series, brands and expected customer for entry into processing.
+    ''' </summary>
+    Private Function PulsarF3() As Boolean
+        Try
+            Dim lote As Long = LLote.Text.A_Integer
+            Dim lote2 As String = LLote2.Text
+            Dim paisOrigen As String = ""
+            Dim operario As String = LCodDesh.Text
+            Dim serie As String = LSerieProduccion.Text
+            Dim cliente As String = _Cliente
+            Dim marcas As String = LMarca.Text
+            If Not _core.Empresa.Operaciones.ET.WinPantallaSeleccionarLoteET(lote, lote2, paisOrigen, operario, True, False, serie, cliente, marcas) Then Return False
+            LLote.Text = Format(lote, "")
+            LLote2.Text = lote2
+            LCodDesh.Text = operario
+            LSerieProduccion.Text = serie
+            LMarca.Text = marcas
+            _Cliente = cliente
+            LClienteTransf.Text = If(cliente = "", "...", cliente)
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+            Return False
+        End Try
+    End Function
+
+    Private Function CambiarDespiece(codDespiece As String) As Boolean
+        Try
+            LCodDespiece.Text = codDespiece
+            LNombreDespiece.Text = If(codDespiece = "", "", _core.Empresa.Despieces.DimeNombre(codDespiece))
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+            Return False
+        End Try
+    End Function
+
+    Private Function SolicitarPesoVisor() As Boolean
+        Try
+            Return Visor1.LeerPeso() <> 0
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Puts the weight for the scanned ID on the display: the article of the ID when the
+    ''' article is taken from it, and with "Tomar el peso de la recepción" the net recorded for the
+    ''' ID (halved for half carcasses, less 2 % with "-2%"); otherwise the scale is read when it
+    ''' shows no weight. False stops the ID.
+    ''' </summary>
+    Private Function ColocaDatosPeso(id As String) As Boolean
+        Try
+            If id = "" Then Return False
+            If UCase(id) = "V" OrElse (id.Length <= 4 AndAlso id.ToUpper.StartsWith("U")) Then Return True
+            If ChTomarArticuloDelId.Checked AndAlso Not (Not _EntradaTransformacion AndAlso _ProgramaMatanza = 1) Then
+                Dim codArticulo As String = _core.Empresa.ProduccionElementos.DimeCodArticulo(id)
+                If codArticulo = "" Then
+                    _core.Utilidades.W_Ko("ID sin artículo: " & id, 0, False)
+                    Return False
+                End If
+                Visor1.Logistica.CodArticulo = codArticulo
+            End If
+            If ChDirectoT.Checked Then
+                Dim v() As Object = _core.dbE.DimeValorCampos("SELECT PESO_BRUTO,TARA FROM " & _core.Empresa.ProduccionElementos.Tabla & " WHERE ID=" & id.SQL_EntreComillas("'"))
+                If v Is Nothing Then
+                    _core.Utilidades.W_Ko("Id no encontrado" & vbCrLf & id, 0, False)
+                    Return False
+                End If
+                Dim neto As Decimal = _core.dbE.A_Decimal(v(0)) - _core.dbE.A_Decimal(v(1))
+                If ChMediasCanales.Checked Then neto /= 2
+                If ChMenosOreo.Checked Then neto *= 0.98D
+                Visor1.Logistica.PesoBrutoVisor = neto + Visor1.Logistica.Tara
+                Return True
+            End If
+            If Visor1.PesoNeto <= 0 Then Return SolicitarPesoVisor()
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Prints the count and net of the weighings listed since the last total, and starts again.
+    ''' </summary>
+    Private Function TotalizarPesadas() As Boolean
+        Try
+            If _ContPesadas = 0 Then Return True
+            ImprimirLinea("  TOTAL: " & Format(_ContPesadas).STR_PonEspacios(4) & "  " & Format(_ContPesadasNeto, _core.FormatoPeso).STR_PonEspacios(12))
+            _ContPesadas = 0
+            _ContPesadasNeto = 0
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+            Return False
+        End Try
+    End Function
+
+    Private _LineasImpresion As New System.Text.StringBuilder
+
+    ''' <summary>
+    ''' Lines go into a print buffer that FinalizarImpresion sends to the printer.
+    ''' </summary>
+    Private Function ImprimirLinea(texto As String) As Boolean
+        _LineasImpresion.AppendLine(texto)
+        _HayQueFinalizarImpresion = True
+        Return True
+    End Function
+
+    Private Function FinalizarImpresion() As Boolean
+        If Not _HayQueFinalizarImpresion Then Return True
+        Try
+            Dim lineas() As String = _LineasImpresion.ToString.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+            Dim pos As Integer = 0
+            Using doc As New System.Drawing.Printing.PrintDocument
+                AddHandler doc.PrintPage,
+                    Sub(s As Object, ev As System.Drawing.Printing.PrintPageEventArgs)
+                        Using f As New Font("Courier New", 9)
+                            Dim y As Single = ev.MarginBounds.Top
+                            While pos < lineas.Length AndAlso y + f.GetHeight(ev.Graphics) <= ev.MarginBounds.Bottom
+                                ev.Graphics.DrawString(lineas(pos), f, Brushes.Black, ev.MarginBounds.Left, y)
+                                y += f.GetHeight(ev.Graphics)
+                                pos += 1
+                            End While
+                        End Using
+                        ev.HasMorePages = pos < lineas.Length
+                    End Sub
+                doc.Print()
+            End Using
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+            Return False
+        Finally
+            _LineasImpresion.Clear()
+            _HayQueFinalizarImpresion = False
+        End Try
+    End Function
 
 End Class

@@ -587,4 +587,261 @@ Partial Public Class XF_PesoBrutoPalet
             Return False
         End Try
     End Function
+
+    Private Function FormatoPeso() As String
+        Return _core.FormatoPeso
+    End Function
+
+    ''' <summary>
+    ''' Recomputes the derived weights: piece tare, theoretical tare (pallets + boxes + pieces when
+    ''' weighing by pieces), calculated net (gross - theoretical tare), real tare (gross - net of the
+    ''' records) and the difference between real and theoretical tare.
+    ''' </summary>
+    Private Function CalcularPesos() As Boolean
+        Try
+            If Not _formCargado Then Return False
+            Dim fmt As String = FormatoPeso()
+            If IsNumeric(TTaraPieza.Text) Then
+                TTaraPiezas.Text = Format(TNumPiezas.Text.A_Decimal * TTaraPieza.Text.A_Decimal / 1000, fmt)
+            End If
+            Dim taraTeorica As Decimal = TTaraPalets.Text.A_Decimal + TTaraCajas.Text.A_Decimal
+            If ChTaraPiezas.Checked Then taraTeorica += TTaraPiezas.Text.A_Decimal
+            TTaraTeorica.Text = Format(taraTeorica, fmt)
+            Dim bruto As Decimal = TPesoBruto.Text.A_Decimal
+            LPesoNetoCalc.Text = Format(bruto - taraTeorica, fmt)
+            If LPesoNeto.Text <> "" Then
+                Dim taraReal As Decimal = bruto - LPesoNeto.Text.A_Decimal
+                TTaraReal.Text = Format(taraReal, fmt)
+                TDiferencia.Text = Format(taraReal - taraTeorica, fmt)
+            End If
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Puts the theoretical gross: the net of the records plus the theoretical tare.
+    ''' </summary>
+    Private Function AjustarPesoBruto() As Boolean
+        Try
+            CalcularPesos()
+            TPesoBruto.Text = Format(LPesoNeto.Text.A_Decimal + TTaraTeorica.Text.A_Decimal, FormatoPeso())
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Squares the weights through the pallet tare: what the real tare leaves after boxes and
+    ''' pieces is shared among the pallets.
+    ''' </summary>
+    Private Function AjustarTaraPalet() As Boolean
+        Try
+            CalcularPesos()
+            Dim taraPalets As Decimal = TTaraReal.Text.A_Decimal - TTaraCajas.Text.A_Decimal
+            If ChTaraPiezas.Checked Then taraPalets -= TTaraPiezas.Text.A_Decimal
+            Dim numPalets As Integer = Math.Max(1, TNumPalets.Text.A_Integer)
+            TNumPalets.Text = numPalets.ToString
+            TTaraPalet.Text = Format(taraPalets / numPalets, FormatoPeso())
+            TTaraPalets.Text = Format(taraPalets, FormatoPeso())
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Brings the net of every record of the pallet to the calculated net, each record keeping
+    ''' its share (factor = calculated net / net of the records) and its own tare.
+    ''' </summary>
+    Private Function AjustarPesoPalet() As Boolean
+        Try
+            Dim netoCalculado As Decimal = LPesoNetoCalc.Text.A_Decimal
+            Dim netoCajas As Decimal = LPesoNeto.Text.A_Decimal
+            If netoCalculado <= 0 OrElse netoCajas <= 0 Then Return False
+            Dim factor As Decimal = netoCalculado / netoCajas
+            Dim dt As DataTable = _core.dbE.DataTable("SELECT ID,PESO_BRUTO,TARA FROM " & _core.Empresa.ProduccionElementos.Tabla & " WHERE COD_PALET=" & SQL_EntreComillas(_SSCC))
+            If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return False
+            For Each r As DataRow In dt.Rows
+                Dim tara As Decimal = _core.dbE.A_Decimal(r("TARA"))
+                Dim neto As Decimal = _core.dbE.A_Decimal(r("PESO_BRUTO")) - tara
+                If Not _core.Empresa.ProduccionElementos.CambiarPeso(r("ID").ToString, CDbl(tara + neto * factor), CDbl(tara)) Then Return False
+            Next
+            LPesoNeto.Text = Format(netoCalculado, FormatoPeso())
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' A multi-lot pallet made from EAN-128 codes has its records without weights: the calculated
+    ''' net and the theoretical tare are shared among them by their number of boxes.
+    ''' </summary>
+    Private Function PaletMultilote_RepartirPesos() As Boolean
+        Try
+            CalcularPesos()
+            Dim netoCalculado As Decimal = LPesoNetoCalc.Text.A_Decimal
+            Dim taraTeorica As Decimal = TTaraTeorica.Text.A_Decimal
+            If netoCalculado <= 0 Then
+                _core.Utilidades.W_Ko("Peso neto incorrecto: " & LPesoNetoCalc.Text)
+                Return False
+            End If
+            Dim dt As DataTable = _core.dbE.DataTable("SELECT ID,NUM_BULTOS FROM " & _core.Empresa.ProduccionElementos.Tabla & " WHERE COD_PALET=" & SQL_EntreComillas(_SSCC) & " ORDER BY ID")
+            If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return False
+            Dim totalCajas As Decimal = 0
+            For Each r As DataRow In dt.Rows
+                totalCajas += Math.Max(1, _core.dbE.A_Integer(r("NUM_BULTOS")))
+            Next
+            For Each r As DataRow In dt.Rows
+                Dim parte As Decimal = Math.Max(1, _core.dbE.A_Integer(r("NUM_BULTOS"))) / totalCajas
+                Dim tara As Decimal = taraTeorica * parte
+                If Not _core.Empresa.ProduccionElementos.CambiarPeso(r("ID").ToString, CDbl(tara + netoCalculado * parte), CDbl(tara)) Then Return False
+            Next
+            LPesoNeto.Text = Format(netoCalculado, FormatoPeso())
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+            Return False
+        End Try
+    End Function
+
+    Private Sub BAceptar_Click(sender As Object, e As EventArgs) Handles BAceptar.Click
+        Aceptar()
+    End Sub
+
+    Private Sub BAjustarPesoBruto_Click(sender As Object, e As EventArgs) Handles BAjustarPesoBruto.Click
+        AjustarPesoBruto()
+    End Sub
+
+    Private Sub BAjustarTaraPalet_Click(sender As Object, e As EventArgs) Handles BAjustarTaraPalet.Click
+        AjustarTaraPalet()
+    End Sub
+
+    Private Sub BCambiarArticulo_Click(sender As Object, e As EventArgs) Handles BCambiarArticulo.Click
+        Try
+            Dim codArticulo As String = _core.Empresa.Articulos.WinPantallaSeleccionar("{Codigo},{Nombre}", , , "CH_PRODUCTO_TERMINADO=1 AND {OmitirAnulados}")
+            codArticulo = SL.Datos.VCad(codArticulo)
+            If codArticulo <> "" Then LCodArticuloFinal.Text = codArticulo
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+        End Try
+    End Sub
+
+    Private Sub BBorrarArticuloFinal_Click(sender As Object, e As EventArgs) Handles BBorrarArticuloFinal.Click
+        LCodArticuloFinal.Text = ""
+    End Sub
+
+    Private Sub LCodArticuloFinal_TextChanged(sender As Object, e As EventArgs) Handles LCodArticuloFinal.TextChanged
+        Try
+            If LCodArticuloFinal.Text = "" Then
+                LNombreArticuloFinal.Text = ""
+            Else
+                LNombreArticuloFinal.Text = _core.Empresa.Articulos.DimeNombre(LCodArticuloFinal.Text)
+            End If
+            BBorrarArticuloFinal.Visible = LCodArticuloFinal.Text <> ""
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Takes the focused record out of the pallet (its SSCC is cleared) and lists the rest again.
+    ''' </summary>
+    Private Sub BEliminarRegistro_Click(sender As Object, e As EventArgs) Handles BEliminarRegistro.Click
+        Try
+            If _strGridDetalle Is Nothing Then Exit Sub
+            Dim dr As DataRow = _strGridDetalle.FilaActual()
+            If dr Is Nothing Then
+                SW.Util.DarMensaje("No hay registro")
+                Exit Sub
+            End If
+            Dim id As String = dr("Id").ToString
+            If MsgBox("¿Quitar el registro " & id & " del palet?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+            _core.Empresa.ProduccionElementos.Actualizar(id, {"COD_PALET"}, {DBNull.Value})
+            RellenarListaRegistros(False)
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' More EAN-128 codes go into the same SSCC.
+    ''' </summary>
+    Private Sub BNuevosRegistros_Click(sender As Object, e As EventArgs) Handles BNuevosRegistros.Click
+        GeneraPaletMultilote()
+    End Sub
+
+    Private Sub ChTaraPiezas_CheckedChanged(sender As Object, e As EventArgs) Handles ChTaraPiezas.CheckedChanged
+        TTaraPieza.Enabled = ChTaraPiezas.Checked
+        TTaraPiezas.Enabled = ChTaraPiezas.Checked
+        CalcularPesos()
+    End Sub
+
+    Private Sub LDiferencia_Click(sender As Object, e As EventArgs) Handles LDiferencia.Click
+        CalcularPesos()
+    End Sub
+
+    Private Sub LTipoRegistro_TextChanged(sender As Object, e As EventArgs) Handles LTipoRegistro.TextChanged
+        Try
+            Me.Text = "Peso bruto de palet (" & LTipoRegistro.Text & ")"
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Pieces follow boxes times pieces per box; the box tare total follows boxes times box tare.
+    ''' </summary>
+    Private Sub TNumCajas_EditValueChanged(sender As Object, e As EventArgs) Handles TNumCajas.EditValueChanged, TNumCajas.TextChanged, TUnidadesCaja.EditValueChanged, TTaraCaja.EditValueChanged
+        Try
+            If Not _formCargado Then Exit Sub
+            Dim unidadesCaja As Integer = TUnidadesCaja.Text.A_Integer
+            If unidadesCaja > 0 Then TNumPiezas.Text = (TNumCajas.Text.A_Integer * unidadesCaja).ToString
+            If IsNumeric(TTaraCaja.Text) Then TTaraCajas.Text = Format(TNumCajas.Text.A_Integer * TTaraCaja.Text.A_Decimal, FormatoPeso())
+            CalcularPesos()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub TPesos_Changed(sender As Object, e As EventArgs) Handles TNumPiezas.EditValueChanged, TTaraPieza.EditValueChanged, TTaraCajas.EditValueChanged, TTaraPalets.EditValueChanged, TTaraPiezas.EditValueChanged, TPesoBruto.TextChanged, LPesoNeto.TextChanged
+        CalcularPesos()
+    End Sub
+
+    ''' <summary>
+    ''' The theoretical and real tares are results: typing in them only refreshes the net and the
+    ''' difference.
+    ''' </summary>
+    Private Sub TTaraTeorica_EditValueChanged(sender As Object, e As EventArgs) Handles TTaraTeorica.EditValueChanged, TTaraTeorica.TextChanged, TTaraReal.EditValueChanged
+        Try
+            If Not _formCargado OrElse Not CType(sender, Control).Focused Then Exit Sub
+            LPesoNetoCalc.Text = Format(TPesoBruto.Text.A_Decimal - TTaraTeorica.Text.A_Decimal, FormatoPeso())
+            TDiferencia.Text = Format(TTaraReal.Text.A_Decimal - TTaraTeorica.Text.A_Decimal, FormatoPeso())
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub XF_PesoBrutoPalet_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        Select Case e.KeyCode
+            Case Keys.F3
+                e.Handled = True
+                Aceptar()
+            Case Keys.F11
+                e.Handled = True
+                Cancelar()
+        End Select
+    End Sub
+
+    Private Sub XF_PesoBrutoPalet_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        Try
+            TimerPeso.Stop()
+            SW.Form.Posicion.Guardar(Me, "_PesPalet")
+        Catch ex As Exception
+        End Try
+    End Sub
+
 End Class

@@ -78,4 +78,24 @@ Partial Public Class XF_PesoBrutoPalet
     ''' </summary>
     Private _controlTarasCJ, _controlTarasPL As __ControlTaras
 
+    ''' <summary>
+    ''' What the caller opens the screen for.
+    ''' </summary>
+    Public Enum Acciones As Integer
+        NuevoPalet
+        EditarPalet
+        AsignarPesoBruto
+    End Enum
+
+    ''' <summary>
+    ''' How the pallet is built: the two new kinds come from the SSCC markers, the other two from
+    ''' the records already in the pallet.
+    ''' </summary>
+    Public Enum TiposPalet As Integer
+        NuevoMonolote
+        NuevoMultiloteEan128
+        MonoloteUnRegistro
+        Multilote
+    End Enum
+
 End Class

@@ -141,4 +141,193 @@ Partial Class frmEtiqueta
     ''' </summary>
     Private _core As __Core
     Private _etiqueta As String
+
+    Private _soloLectura As Boolean
+
+    ''' <summary>
+    ''' The columns of TB_ETIQUETAS that hold each label type, in the order of the check boxes.
+    ''' </summary>
+    Private Function ChecksTipo() As KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)()
+        Return {New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChPrincipal, "CH_PRINCIPAL"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChMatanza, "CH_MATANZA"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChPiezas, "CH_PIEZAS"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChPicking, "CH_PICKING"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChTerceros, "CH_TERCEROS"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChRecepcion, "CH_RECEPCION"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChProdTerminado, "CH_PROD_TERMINADO"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChDireccion, "CH_DIRECCION"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChArticulos, "CH_ARTICULOS"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChDeposito, "CH_DEPOSITO"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChAgrupCajas, "CH_AGRUP_CAJA"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChTicket, "CH_TICKETS"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChDespiece, "CH_DESPIECE"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChPalet, "CH_PALETS"),
+                New KeyValuePair(Of DevExpress.XtraEditors.CheckEdit, String)(ChCajaE2, "CH_CAJAE2")}
+    End Function
+
+    ''' <summary>
+    ''' An empty code opens a new label.
+    ''' </summary>
+    Public Sub New(core_ As __Core, codigo_ As String, soloLectura_ As Boolean)
+        InitializeComponent()
+        _core = core_
+        _etiqueta = codigo_
+        _soloLectura = soloLectura_
+    End Sub
+
+    Private Sub frmEtiqueta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+            SL_TipoEtiquetadora.CargarFuncionesSeleccion("", "Codigo", "Descripcion", _core.dbE, "SELECT Codigo,Descripcion FROM TB_ETIQ_TIPOS", "", False, "##MantenerValor##", -1, True)
+            BBI_GrabarCerrar.Enabled = Not _soloLectura
+            If _etiqueta = "" Then
+                TCodigo.Properties.ReadOnly = False
+                Me.Text = "Nueva etiqueta"
+                Exit Sub
+            End If
+            Dim dr As DataRow = _core.Empresa.Etiquetas.DataRow(_etiqueta)
+            If dr Is Nothing Then
+                MsgBox("Etiqueta no encontrada: " & _etiqueta)
+                Exit Sub
+            End If
+            TCodigo.Text = _etiqueta
+            TCodigo.Properties.ReadOnly = True
+            TNombre.Text = dr("DESCRIPCION").ToString
+            TArchivo.Text = dr("ARCHIVO").ToString
+            TContenido.Text = dr("CONTENIDO").ToString
+            TObservaciones.Text = dr("Observacion").ToString
+            TUltimoUso.Text = dr("UltimoUso").ToString
+            TFechaAnulacion.Text = dr("FechaAnulacion").ToString
+            SL_TipoEtiquetadora.EditValue = dr("TipoEtiquetadora").ToString
+            For Each ch In ChecksTipo()
+                ch.Key.Checked = _core.dbE.A_Integer(dr(ch.Value)) <> 0
+            Next
+            Me.Text = "Etiqueta " & _etiqueta
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Function Grabar() As Boolean
+        Try
+            Dim codigo As String = TCodigo.Text.Trim.Replace("'", "")
+            If codigo = "" Then
+                MsgBox("Indique el código de la etiqueta")
+                Return False
+            End If
+            Dim tipoEtiquetadora As String = SL_TipoEtiquetadora.ValorCodigo
+            Dim campos() As String = {"DESCRIPCION", "ARCHIVO", "CONTENIDO", "Observacion", "TipoEtiquetadora"}
+            Dim valores() As Object = {TNombre.Text, TArchivo.Text, If(TContenido.Text = "", CObj(DBNull.Value), TContenido.Text), TObservaciones.Text,
+                                       If(tipoEtiquetadora = "", CObj(DBNull.Value), tipoEtiquetadora)}
+            For Each ch In ChecksTipo()
+                _core.dbE.CV_Incrementar(campos, valores, ch.Value, If(ch.Key.Checked, 1, 0), -1, Nothing, False)
+            Next
+            If _etiqueta = "" Then
+                If _core.Empresa.Etiquetas.Existe(codigo) Then
+                    MsgBox("Ya existe la etiqueta " & codigo)
+                    Return False
+                End If
+                _core.dbE.CV_Incrementar(campos, valores, "COD_ETIQUETA", codigo, -1, Nothing, False)
+                If _core.Empresa.Etiquetas.Nuevo(campos, valores, Nothing) Is Nothing Then Return False
+                _etiqueta = codigo
+                Return True
+            End If
+            Return _core.Empresa.Etiquetas.Actualizar(_etiqueta, campos, valores, Nothing)
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+            Return False
+        End Try
+    End Function
+
+    Private Sub BBI_GrabarCerrar_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_GrabarCerrar.ItemClick
+        If _soloLectura Then Exit Sub
+        If Grabar() Then
+            DialogResult = DialogResult.OK
+            Close()
+        End If
+    End Sub
+
+    Private Sub BBI_Cancelar_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_Cancelar.ItemClick
+        DialogResult = DialogResult.Cancel
+        Close()
+    End Sub
+
+    Private Sub frmEtiqueta_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F3 Then
+            e.Handled = True
+            BBI_GrabarCerrar_ItemClick(Nothing, Nothing)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes into the content a label printed through StrInformes: the report chosen, its
+    ''' condition and copies, in the lines the label printer reads.
+    ''' </summary>
+    Private Sub BBI_StrInformes_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_StrInformes.ItemClick
+        Try
+            Dim conf As DrameZa.ControlImpresion.ConfiguracionImpresion = _core.Utilidades.Informes.SeleccionaInformeDX()
+            If conf Is Nothing OrElse conf.Formato = "" Then Exit Sub
+            TContenido.Text = "StrInformes" & vbCrLf & "INFORME=" & conf.Formato & vbCrLf & "CONDICION=" & vbCrLf & "COPIAS=1"
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub TArchivo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles TArchivo.ButtonClick
+        Try
+            Using dlg As New OpenFileDialog
+                dlg.Title = "Archivo de contenido"
+                If TArchivo.Text <> "" Then dlg.FileName = TArchivo.Text
+                If dlg.ShowDialog(Me) = DialogResult.OK Then TArchivo.Text = dlg.FileName
+            End Using
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Imports the content of the file into the content cell.
+    ''' </summary>
+    Private Sub BCopiarArchivo_Click(sender As Object, e As EventArgs) Handles BCopiarArchivo.Click
+        Try
+            If Not IO.File.Exists(TArchivo.Text) Then
+                MsgBox("Archivo no encontrado: " & TArchivo.Text)
+                Exit Sub
+            End If
+            TContenido.Text = IO.File.ReadAllText(TArchivo.Text, System.Text.Encoding.Default)
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BAbrirArchivo_Click(sender As Object, e As EventArgs) Handles BAbrirArchivo.Click
+        Try
+            If Not IO.File.Exists(TArchivo.Text) Then
+                MsgBox("Archivo no encontrado: " & TArchivo.Text)
+                Exit Sub
+            End If
+            Process.Start(TArchivo.Text)
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BMarcarTodas_Click(sender As Object, e As EventArgs) Handles BMarcarTodas.Click
+        For Each ch In ChecksTipo()
+            ch.Key.Checked = True
+        Next
+    End Sub
+
+    Private Sub BDesmarcarTodas_Click(sender As Object, e As EventArgs) Handles BDesmarcarTodas.Click
+        For Each ch In ChecksTipo()
+            ch.Key.Checked = False
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A label with content is printed from it and its file is not read, so the file caption is
+    ''' only active while the content is empty.
+    ''' </summary>
+    Private Sub TContenido_EditValueChanged(sender As Object, e As EventArgs) Handles TContenido.EditValueChanged
+        LArchivo.Enabled = TContenido.Text = ""
+    End Sub
 End Class
