@@ -18,6 +18,14 @@ Partial Public Class __Core
       Public z_DT_ProveedoresCentros As DataTable 'Temporal para rendimiento
 
       ''' <summary>
+      ''' A centre is keyed by type, third party and centre code (see DimeCodigoCentro).
+      ''' </summary>
+      Public Sub New(ByVal core_ As __Core)
+        MyBase.New(core_.Conexion, "Centros", Crear_DD(core_.Empresa.TablaCentros, "C", "", "COD_TIPO,COD_TERCERO,COD_CENTRO", "NOMBRE", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 12), "Centros", 300)
+        _core = core_
+      End Sub
+
+      ''' <summary>
       ''' Searches the centres by exact code first, then by partial match on code, name, e-mail,
       ''' web, address, phone 1, phone 2 and fax, stopping at the first field that gives any match.
       ''' Returns the number of matching rows, and only the first row fills the ByRef outputs.

@@ -333,7 +333,7 @@ Partial Public Class __Core
                 ''' a modification, AlbVImprimirModific decides: 0 asks, negative skips, positive
                 ''' prints.
                 ''' </summary>
-                Private Function ComprImprimir(CodPedido As String, EsModificacion As Boolean) As Boolean
+                Private Function ComprImprimir(CodPedido As String, Optional EsModificacion As Boolean = False) As Boolean
                     'Devuelve: si ha ido
                     Try
                         Dim N As Integer = NumeroLineas(CodPedido)

@@ -421,3 +421,16 @@ Partial Public Class FAlbVEditar
     End Function
 
 End Class
+
+''' <summary>
+''' Log areas and actions written through Conexion.Log.Registrar by name (NameOf).
+''' </summary>
+Public Enum TiposConexionesLog
+    AlbV
+End Enum
+
+Public Enum TiposEnLogAlbV
+    NuevaLinea
+    EditLinea
+    BorraLinea
+End Enum

@@ -289,6 +289,8 @@ Partial Public Class FAlbVEditar
         End Try
     End Sub
 
+    Private _BFiltrarInsertado As Boolean
+
     Private Sub DataGrLineas_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles StrGrLineas.CellEnter
         Try
             ' BFiltrar becomes a child of the grid only once; the flag keeps it from being added

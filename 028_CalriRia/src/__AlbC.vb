@@ -257,7 +257,7 @@ Partial Public Class __Core
                                     ' The tariff is priced on the larger of ordered and delivered
                                     ' quantities. For example, UDS 10 and UD_REAL 12 price 12
                                     ' units.
-                                    precioCalculado = _core.Empresa.Tarifas.DimePrecio(True, tarifa, codArticulo, Math.Max(uds, udsReal), Math.Max(kgs, kgsReal), monedaDoc, Format(fechaDoc, "dd/MM/yyyy"), oriPrecio:=0)
+                                    precioCalculado = _core.Empresa.Tarifas.DimePrecio(True, tarifa, codArticulo, Math.Max(uds, udsReal), Math.Max(kgs, kgsReal), monedaDoc, Format(fechaDoc, "dd/MM/yyyy"))
                                 Else
                                     precioCalculado = PrecioMon
                                 End If

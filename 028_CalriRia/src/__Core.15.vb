@@ -33,11 +33,11 @@ Partial Public Class __Core
                 ''' Customer, VAT regime, price, VAT-inclusive price and missing units or kilos are
                 ''' resolved before the insert.
                 ''' </summary>
-                Public Function GrabarLineaPedido(ByVal CodPedido As String, ByVal Fecha As Date,
-                                                   ByVal CodArt As String, ByRef CodTercero As String, ByRef CodCentro As String, ByRef TipoTercero As String,
-                                                   ByVal UdsPedido As Double,
-                                                   ByVal KgsPedido As Double,
-                                                   ByVal Precio As Double, ByRef RegIva As String,
+                Public Function GrabarLineaPedido(ByVal CodPedido As String, Optional ByVal Fecha As Date = Nothing,
+                                                   Optional ByVal CodArt As String = "", Optional ByRef CodTercero As String = "", Optional ByRef CodCentro As String = "", Optional ByRef TipoTercero As String = "",
+                                                   Optional ByVal UdsPedido As Double = 0,
+                                                   Optional ByVal KgsPedido As Double = 0,
+                                                   Optional ByVal Precio As Double = 0, Optional ByRef RegIva As String = "",
                                                    Optional ByVal UdReal As Double = 0, Optional KgReal As Double = 0,
                                                    Optional ByVal UdServidas As Double = 0,
                                                    Optional ByVal KgServidos As Double = 0,

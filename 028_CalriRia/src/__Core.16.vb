@@ -40,7 +40,7 @@ Partial Public Class __Core
                 ''' zero price counts as no price given. With desasignar it subtracts instead of
                 ''' adding. Any error is shown and returns False.
                 ''' </summary>
-                Public Function Incrementar(CodPedido As String, CodArticulo As String, logistica As __Logistica, desasignar As Boolean, Unidades As Decimal, UdsPiezas As Integer, incrementarUnPalet As Boolean _
+                Public Function Incrementar(CodPedido As String, CodArticulo As String, logistica As __Logistica, Optional desasignar As Boolean = False, Optional Unidades As Decimal = 0, Optional UdsPiezas As Integer = 0, Optional incrementarUnPalet As Boolean = False _
                                          , Optional Lote As String = "", Optional ByRef Precio As Double = 0) As Boolean
                     Try
                         Dim hayPrecio As Boolean = False
@@ -76,8 +76,8 @@ Partial Public Class __Core
                     End Try
                 End Function
 
-                Public Function IncrementarLinea(CodPedido As String, Linea As Integer, logistica As __Logistica, desasignar As Boolean, unidades As Decimal, UdsPiezas As Integer _
-                                            , Lote As String, incrementarUnPalet As Boolean, Optional ByRef respUds As Decimal = Nothing _
+                Public Function IncrementarLinea(CodPedido As String, Linea As Integer, logistica As __Logistica, Optional desasignar As Boolean = False, Optional unidades As Decimal = 0, Optional UdsPiezas As Integer = 0 _
+                                            , Optional Lote As String = "", Optional incrementarUnPalet As Boolean = False, Optional ByRef respUds As Decimal = Nothing _
                                             , Optional cantidadBarquetas As Integer = 0, Optional infoLog As String = "") As Boolean
                     Try
                         Dim sql As String

@@ -43,7 +43,7 @@ Partial Public Class __Core
             Public Function WinPantallaSeleccionarOperario(ByVal CasillaTexto As Control, ByVal Multiseleccion As Boolean) As String
                 Return _core.Utilidades.Seleccionar(CasillaTexto, "COD_PERSONAL,NOMBRE,APELLIDOS", "PERSONAL", "COD_PERSONAL,NOMBRE,APELLIDOS", "CH_DESHUESADOR=1 AND FechaAnulacion IS NULL", "COD_PERSONAL", "Seleccione OPERARIO", Multiseleccion, Nothing, "")
             End Function
-            Public Function WinPantallaSeleccionarRepartidor(ByVal CasillaTexto As TextBox, ByVal Multiseleccion As Boolean) As String
+            Public Function WinPantallaSeleccionarRepartidor(Optional ByVal CasillaTexto As TextBox = Nothing, Optional ByVal Multiseleccion As Boolean = False) As String
                 Return _core.Utilidades.Seleccionar(CasillaTexto, "COD_PERSONAL,NOMBRE,APELLIDOS,TELEFONO1", "PERSONAL", "COD_PERSONAL,NOMBRE,APELLIDOS", "CH_REPARTIDOR=1 AND FechaAnulacion IS NULL", "COD_PERSONAL", "Seleccione repartidor", Multiseleccion, Nothing, "")
             End Function
         End Class

@@ -664,6 +664,55 @@ Partial Public Class __Core
         Public Property TablaCentros As String
         Public Property TablaTerceros As String
         Public Property TablaPT As String
+
+        ''' <summary>
+        ''' The customer's own code, name, EAN and box units of an article, keyed by third party and
+        ''' article (TB_DESCRIP_ARTICULOS), and the same per centre (TB_DESCRIP_ARTICULOS2).
+        ''' </summary>
+        Public Class __ArticulosTercero : Inherits NorsaNia.__Maestro
+            Private _core As __Core
+            Public Sub New(core_ As __Core)
+                MyBase.New(core_.Conexion, "ArticulosTercero", Crear_DD("TB_DESCRIP_ARTICULOS", "DA", "", "COD_TERCERO,COD_ARTICULO", "NOMBRE", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "OBSERVACION", True, 15), "Artículos de tercero", 300)
+                _core = core_
+            End Sub
+        End Class
+
+        Public Class __ArticulosCentro : Inherits NorsaNia.__Maestro
+            Private _core As __Core
+            Public Sub New(core_ As __Core)
+                MyBase.New(core_.Conexion, "ArticulosCentro", Crear_DD("TB_DESCRIP_ARTICULOS2", "DC", "", "COD_TERCERO,COD_CENTRO,COD_ARTICULO", "NOMBRE", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "OBSERVACION", True, 15), "Artículos de centro", 300)
+                _core = core_
+            End Sub
+        End Class
+
+        ''' <summary>
+        ''' Variants of an article (TB_ART_VARIANTES), each valid between VigenteDesde and
+        ''' VigenteHasta when those are given.
+        ''' </summary>
+        Public Class __ArtVariantes : Inherits NorsaNia.__Maestro
+            Public Sub New(cnx As NorsaNia.__Conexion)
+                MyBase.New(cnx, "ArtVariantes", Crear_DD("TB_ART_VARIANTES", "AV", "Id", "", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 15), "Variantes de artículo", 300)
+            End Sub
+
+            ''' <summary>
+            ''' The Id of the variant picked among those of the article valid on fecha; 0 when there is
+            ''' none or the choice is cancelled.
+            ''' </summary>
+            Public Function WinPantallaSeleccionarVariante(codArticulo As String, fecha As Date) As Integer
+                Try
+                    Dim sql As String = "SELECT Id,Nombre FROM TB_ART_VARIANTES WHERE FechaAnulacion IS NULL"
+                    sql &= " AND CodArticulo=" & _DB.SQL.PonComillas(codArticulo)
+                    sql &= " AND (VigenteDesde IS NULL OR VigenteDesde<=" & _DB.SQL.A_Fecha(fecha) & ")"
+                    sql &= " AND (VigenteHasta IS NULL OR VigenteHasta>=" & _DB.SQL.A_Fecha(fecha) & ")"
+                    sql &= " ORDER BY Id"
+                    Dim seleccion As String = _DB.WPantalla_Seleccion(sql, "Variante de " & codArticulo, "", "", False, 1)
+                    Return SL.Datos.VCad(seleccion, "~").A_Integer
+                Catch ex As Exception
+                    SW.Util.MostrarError(ex, "")
+                    Return 0
+                End Try
+            End Function
+        End Class
     End Class
 
 

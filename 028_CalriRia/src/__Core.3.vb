@@ -361,8 +361,35 @@ Partial Public Class __Core
 
             End Class
 
+            ''' <summary>
+            ''' Warehouse types and warehouses, masters in AL_TiposAlmacen and AL_Almacenes.
+            ''' </summary>
+            Public Class __TiposAlmacen : Inherits NorsaNia.__Maestro
+                Public Sub New(cnx As NorsaNia.__Conexion)
+                    MyBase.New(cnx, "TiposAlmacen", Crear_DD("AL_TiposAlmacen", "TAL", "", "Tipo", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 15), "Tipos de almacén", 300)
+                End Sub
+            End Class
+
+            Public Class __Almacenes : Inherits NorsaNia.__Maestro
+                Public Sub New(cnx As NorsaNia.__Conexion)
+                    MyBase.New(cnx, "Almacenes", Crear_DD("AL_Almacenes", "ALM", "", "Almacen", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 15), "Almacenes", 300)
+                End Sub
+            End Class
+
             Partial Public Class __PorSaldos
                 Dim _core As __Core
+
+                ''' <summary>
+                ''' Movement types; the name is what AL_Movim.TipoMov stores: purchase and sales
+                ''' delivery notes, inventory, adjustment and transfer.
+                ''' </summary>
+                Public Enum TiposMov
+                    AC
+                    AV
+                    [IN]
+                    RE
+                    TR
+                End Enum
 
                 Public Sub New(core_ As __Core)
                     _core = core_

@@ -18,7 +18,7 @@ Partial Public Class __Core
 
         Partial Public Class __ProduccionElementos : Inherits NorsaNia.__Maestro
 
-            Public Function ReemplazarValoresEtiqueta(id As String, formatoEti As String, esAgrupacion As Boolean, Optional tablaAlternativa As String = "") As String
+            Public Function ReemplazarValoresEtiqueta(id As String, formatoEti As String, Optional esAgrupacion As Boolean = False, Optional tablaAlternativa As String = "") As String
                 Try
                     ' An empty table name means this master's own table. It is used both for the
                     ' lookup and for the short-code update.

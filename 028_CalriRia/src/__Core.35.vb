@@ -176,7 +176,7 @@ Partial Public Class __Core
                                      ByVal fechaProduccion As Date,
                                      ByVal fechaEnvasado As Date, ByVal lote As Int64, ByVal lote2 As String,
                                      ByVal estado As Estados,
-                                     ByVal ubicacion As String,
+                                     Optional ByVal ubicacion As String = "",
                                      Optional ByVal idDado As String = "",
                                      Optional ByVal campos As String() = Nothing, Optional ByVal valores As Object() = Nothing, Optional ByVal reagrupacion As String = "") As String
                 If CV_ID(idDado, campos, valores) = False Then Return ""

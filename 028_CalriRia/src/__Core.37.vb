@@ -425,7 +425,7 @@ Partial Public Class __Core
                 Return CType(_core.dbE, SL.__DB).DimeValorCampo(sql).A_Integer_O
             End Function
 
-            Public Function EstaBloqueado(dbIds As SW.__DB, sscc As String, comprLoteSTR As Boolean, comprLoteSGI As Boolean, tipo As TipoAgrupaciones,
+            Public Function EstaBloqueado(dbIds As SW.__DB, sscc As String, Optional comprLoteSTR As Boolean = True, Optional comprLoteSGI As Boolean = False, Optional tipo As TipoAgrupaciones = TipoAgrupaciones.SinDefinir,
                                           Optional ByRef dtElem As DataTable = Nothing) As Boolean
                 Dim Sql As String = "SELECT ID,NumCajas,LoteOrigen,Lote2Origen,FechaBloqueo,COD_ARTICULO FROM " & TablaElementos
                 Select Case tipo
@@ -478,7 +478,7 @@ Partial Public Class __Core
             End Function
 
 
-            Public Function DimeNuevoSSCC(esCaja As Boolean, Optional codPedido As String = "") As String
+            Public Function DimeNuevoSSCC(Optional esCaja As Boolean = False, Optional codPedido As String = "") As String
                 Try
 
                     Dim prefijo As String

@@ -113,8 +113,8 @@ Partial Public Class __Core
             ''' For purchases, the centre's tariff is used only when centre, type and third party
             ''' are all given. Otherwise the supplier's TARIFA_PRO is used.
             ''' </summary>
-            Public Function DimeTarifa(ByVal esCompra As Boolean, ByVal tipoTercero As String,
-                                   ByVal codTercero As String, ByVal codCentro As String,
+            Public Function DimeTarifa(Optional ByVal esCompra As Boolean = False, Optional ByVal tipoTercero As String = "",
+                                   Optional ByVal codTercero As String = "", Optional ByVal codCentro As String = "",
                                    Optional ByVal tarifaPVP As Boolean = False) As String
 
                 Try
@@ -162,7 +162,7 @@ Partial Public Class __Core
             ''' <param name="FechaDocumento"></param>
             ''' <param name="FechaPedido"></param>
             ''' <returns></returns>
-            Public Function DimeFechaCalculo(ByVal EsCompra As Boolean, ByVal FechaDocumento As String, Optional ByVal FechaPedido As String = "") As String
+            Public Function DimeFechaCalculo(Optional ByVal EsCompra As Boolean = False, Optional ByVal FechaDocumento As String = "", Optional ByVal FechaPedido As String = "") As String
                 ' SIS takes the system clock, STR takes _core.Fecha, and PED takes the order date,
                 ' then the document date. Any other value is handled as DOC.
                 Dim tipo As String
@@ -214,7 +214,7 @@ Partial Public Class __Core
             ''' <param name="fLog">Si fLog existe,se van escribiendo los pasos que se están siguiendo para el cálculo del precio</param>
             ''' <returns></returns>
             ''' <remarks></remarks>
-            Public Function DimePrecio(ByVal esCompra As Boolean, ByVal tarifa As String, ByVal articulo As String, _
+            Public Function DimePrecio(Optional ByVal esCompra As Boolean = False, Optional ByVal tarifa As String = "", Optional ByVal articulo As String = "", _
                                 Optional ByVal Uds As Double = 0, _
                                 Optional ByVal Peso As Double = 0, _
                                 Optional ByVal moneda As String = "", _

@@ -228,7 +228,7 @@ Partial Public Class __Core
                             ByVal CondicionAdicional As String,
                             ByVal CamposOrden As String,
                             ByVal Titulo As String,
-                            ByVal MultiSeleccion As Boolean,
+                            Optional ByVal MultiSeleccion As Boolean = False,
                             Optional ByVal LDescripcion As System.Windows.Forms.Label = Nothing,
                             Optional ByRef RespNombre As String = "") As String
             Try

@@ -89,7 +89,7 @@ Partial Public Class __Core
         End Function
 
         Public Function ComprobarDatamatrix(ByVal plu As String,
-                      ByVal fechaEntrega As Date,
+                      Optional ByVal fechaEntrega As Date = Nothing,
                       Optional ByVal datamatrix As String = "",
                       Optional ByRef sLoteDmx As String = "",
                       Optional ByRef codArtDmx As String = "",

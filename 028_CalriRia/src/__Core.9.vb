@@ -12,6 +12,10 @@ Partial Public Class __Core
 			Partial Public Class __AlbV
 				Inherits NorsaNia.__Maestro
 
+				' Order header data of the last ExpedicionPorId call, reused for 15 seconds.
+				Private mExpIdCodPedido, mExpIdCodCliente, mExpIdTipoTercero, mExpIdCodPedidoCli, mExpIdCodProveedor As String
+				Private mExpIdFecha As Date
+
 				''' <summary>
 				''' Expedición por ID
 				''' </summary>

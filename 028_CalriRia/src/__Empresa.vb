@@ -174,7 +174,7 @@ Partial Public Class __Core
                         Return False
                     End Try
                 End Function
-                Public Function WinPantallaEditarAlbV(ByVal CodPedido As String, ByRef FormPadre As System.Windows.Forms.Form) As Boolean
+                Public Function WinPantallaEditarAlbV(ByVal CodPedido As String, Optional ByRef FormPadre As System.Windows.Forms.Form = Nothing) As Boolean
                     Try
                         Dim Cerrado As Boolean
                         Cerrado = Me.EstaCerrado(CodPedido)

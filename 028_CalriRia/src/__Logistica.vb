@@ -515,7 +515,7 @@ Public Class __Logistica
     ''' Builds a lot for an article. Setting CodArticulo loads its palet, box, unit and weight
     ''' defaults.
     ''' </summary>
-    Public Sub New(ByVal core_ As __Core, ByVal tipoRegistro_ As tiposRegistro, ByVal codArticulo_ As String, ByVal pesoBruto_ As Decimal, ByVal numPalets_ As Integer, ByVal numCajas_ As Integer, ByVal destararUnidades_ As Boolean, _
+    Public Sub New(ByVal core_ As __Core, ByVal tipoRegistro_ As tiposRegistro, ByVal codArticulo_ As String, Optional ByVal pesoBruto_ As Decimal = 0, Optional ByVal numPalets_ As Integer = 0, Optional ByVal numCajas_ As Integer = 0, Optional ByVal destararUnidades_ As Boolean = False, _
                    Optional numUnidades_ As Integer = 0, Optional formatoPeso_ As String = "")
 
         _core = core_

@@ -4,8 +4,8 @@ Partial Public Class __Core
             Inherits NorsaNia.__Maestro
 
             Public Function EstaLoteBloqueado(id As String,
-                                              comprobarBloqueoSTR As Boolean,
-                                              comprobarBloqueoSGI As Boolean) As Boolean
+                                              Optional comprobarBloqueoSTR As Boolean = True,
+                                              Optional comprobarBloqueoSGI As Boolean = False) As Boolean
 
                 If Not comprobarBloqueoSTR AndAlso Not comprobarBloqueoSGI Then Return False
 

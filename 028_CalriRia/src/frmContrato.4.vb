@@ -371,6 +371,11 @@ Partial Public Class frmContrato
 #Region "Docs"
 
     ''' <summary>
+    ''' Last document type shown in the documents tab.
+    ''' </summary>
+    Private _tipoPAF As String = ""
+
+    ''' <summary>
     ''' An empty type reuses the last type shown; a non-empty type becomes the new last type. Only
     ''' the first letter decides the query: P for orders, A for delivery notes, F for invoices.
     ''' </summary>
