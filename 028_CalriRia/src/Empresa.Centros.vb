@@ -6,7 +6,7 @@ Imports DorraLor.DX_Funciones
 Imports StrExtensiones.Extensiones
 Imports StrLib.LIB_Funciones
 Imports NorsaNia
-Imports StrSincro.Sincro_Funciones
+Imports StrSincro.ModSubs
 
 Partial Public Class __Core
   Partial Class __Empresa

@@ -121,7 +121,7 @@ Partial Public Class FAlbVEditar
         End Try
     End Sub
 
-    Private Sub TSB_GrabarDejandoAbierto_Click(sender As Object, e As EventArgs)
+    Private Sub TSB_GrabarDejandoAbierto_Click(sender As Object, e As EventArgs) Handles TSB_GrabarDejandoAbierto.Click
         Try
             ' The form closes with OK only when the line check and the save both succeed.
             If ComprobarLineasDeDocumento(True) Then
@@ -135,7 +135,7 @@ Partial Public Class FAlbVEditar
         End Try
     End Sub
 
-    Private Sub ExpMercanciaColgadaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExpMercanciaColgadaMenuItem_Click(sender As Object, e As EventArgs) Handles ExpMercanciaColgadaMenuItem.Click, BExpMercanciaColgada.Click
         Try
             ' The document is saved first so the channels screen works on stored data. Rellenar
             ' then reloads the form.
@@ -152,7 +152,7 @@ Partial Public Class FAlbVEditar
         ColocarColoresGrid()
     End Sub
 
-    Private Sub LCodPedidoOri_Click(sender As Object, e As EventArgs)
+    Private Sub LCodPedidoOri_Click(sender As Object, e As EventArgs) Handles LCodPedidoOri.Click
         Try
             If LCodPedidoOri.Text <> "" Then
                 SW.Util.DarMensaje("Abriendo pedido original")
@@ -165,7 +165,7 @@ Partial Public Class FAlbVEditar
         End Try
     End Sub
 
-    Private Sub BIdAcceso_Click(sender As Object, e As EventArgs)
+    Private Sub BIdAcceso_Click(sender As Object, e As EventArgs) Handles BIdAcceso.Click
         Try
             ' Access needs a saved document code.
             If _CodigoPedido <> "" Then
@@ -192,16 +192,16 @@ Partial Public Class FAlbVEditar
         End Try
     End Sub
 
-    Private Sub RaPedidoOriginalDetallado_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub RaPedidoOriginalDetallado_SelectedIndexChanged(sender As Object, e As EventArgs) Handles RaPedidoOriginalDetallado.SelectedIndexChanged
         RellenaPedidoOriginal()
     End Sub
 
-    Private Sub BCierrePrev_Click(sender As Object, e As EventArgs)
+    Private Sub BCierrePrev_Click(sender As Object, e As EventArgs) Handles BCierrePrev.Click
         Dim formato As String = ""
         SW.Util.MostrarCalendario(TCierrePrev, formato)
     End Sub
 
-    Private Sub BPreparacionPrev_Click(sender As Object, e As EventArgs)
+    Private Sub BPreparacionPrev_Click(sender As Object, e As EventArgs) Handles BPreparacionPrev.Click
         Dim formato As String = ""
         SW.Util.MostrarCalendario(TPreparacionPrev, formato)
     End Sub

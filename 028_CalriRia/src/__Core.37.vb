@@ -1,7 +1,7 @@
 Imports SL.Datos.__CodigosBarras
 Imports StrControles.WinUtilidades
 Imports SW.Util
-Imports StrGeneradorArchivos.__GA
+Imports StrGeneradorArchivos.ClGeneradorArchivos
 Imports StrExtensiones.Extensiones
 
 Partial Public Class __Core

@@ -5,7 +5,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Base
 Imports StrControles
 Imports StrControles.FRibbon
-Imports ZalsaNia.DashboardCore.DashboardService
+Imports ZalsaNia
 Imports NorsaNia
 Imports NorsaNia.__Maestro
 Imports CalriRia.__Core.__Empresa.__Magnitudes
@@ -17,7 +17,7 @@ Imports System.Net.Mail
 Imports StrAuth
 Imports SW.Implementacion_de_Informes_DevExpress
 Imports StrControles.Macros
-Imports StrGeneradorArchivos.__Core
+Imports StrGeneradorArchivos.ClGeneradorArchivos
 Imports NorsaNia.__Conexion
 Imports SL.Windows_Registro
 Imports SW

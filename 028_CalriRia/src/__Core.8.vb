@@ -4,7 +4,7 @@ Imports DevExpress.XtraLayout
 Imports DevExpress.XtraTreeList
 Imports StrControles
 Imports ZalsaNia
-Imports StrDibal.__Dibal
+Imports StrDibal.VisorDibal
 Imports DorraLor
 Imports StrLib
 Imports NorsaNia

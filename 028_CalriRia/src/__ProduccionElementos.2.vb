@@ -4,7 +4,7 @@ Imports StrConfig.General
 Imports System.Data
 Imports SW.FGrDatos
 Imports StrLib.Productos
-Imports StrTextExtractor.Ccb128
+Imports StrTextExtractor.__TextExtractor
 
 Partial Public Class __Core
 
