@@ -208,4 +208,113 @@ Partial Public Class FAlbVEditar
     Private _ctr_VerDetalleMenuItem As System.Windows.Forms.CheckBox
     Private _ctr_PermitirCambiarLoteMenuItem As System.Windows.Forms.CheckBox
     Private _ctr_PermitirNuevaLineaAlPrepararMenuItem As System.Windows.Forms.CheckBox
+
+    Public Sub New(core_ As __Core)
+        InitializeComponent()
+        _core = core_
+    End Sub
+
+    ''' <summary>
+    ''' Grid column positions, in the order RellenaLineas selects the line columns.
+    ''' </summary>
+    Private Sub AsignarColumnas()
+        _ColCodPedido = 0 : _ColLinea = 1 : _ColUdPedido = 2 : _ColKgPedido = 3 : _ColCodArticulo = 4
+        _ColConcepto = 5 : _ColDescripcion = 6 : _ColEstado = 7 : _ColPrecio = 8 : _ColUdAlbaran = 9
+        _ColKgAlbaran = 10 : _ColImporteBruto = 11 : _ColTipoPrecio = 12 : _ColTipIva = 13 : _ColPorcIva = 14
+        _ColPorcRe = 15 : _ColDesc1 = 16 : _ColDesc2 = 17 : _ColDesc3 = 18 : _ColDesc4 = 19 : _ColDesc5 = 20
+        _ColLote = 21 : _ColUdSonCalculadas = 22 : _ColKgSonCalculados = 23 : _ColOrden = 24 : _ColUdIni = 25 : _ColkgIni = 26
+    End Sub
+
+    ''' <summary>
+    ''' Opens the document given in _CodigoPedido, or a new order or delivery note (with the customer
+    ''' in _TipoTercero/_CodTercero/_CodCentro when the caller gives one).
+    ''' </summary>
+    Private Sub FAlbVEditar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+            _Rellenando = True
+            _Eventos = New SW.Form.__Eventos
+            _ClEvT = New __Core.__Empresa.__Terceros.__EventosTercero(_core)
+            _PSetting = New System.Drawing.Printing.PrinterSettings
+            _FormatoDiv = _core.Empresa.FormatoMoneda
+            If _NDtos = 0 Then _NDtos = 1
+            NumeroDtosLinMenuItem.Text = "Número de descuentos en línea: " & _NDtos.ToString
+            AsignarColumnas()
+            CoPrioridad.Items.AddRange({"Normal", "1", "2"})
+            CoTipoExpedicion.Items.AddRange({"Cliente", "Proveedor"})
+            CoTipoAlb.Items.AddRange({"", "R", "D", "F", "U", "S"})
+            _core.Sistema.Monedas.WinRellenaCombo(CoDivisa, False, "{OmitirAnulados}", "{CampoNombre}", False, False, "", True, "")
+            CoPrioridad.SelectedIndex = 0
+            CoTipoAlb.SelectedIndex = If(_EsPedido, 0, 1)
+            CoTipoExpedicion.SelectedIndex = 0
+            If _CodigoPedido = "" Then
+                TFecha_0.Text = Format(Now, "G")
+                TFecha_1.Text = Format(_core.Fecha, "d")
+                _FechaAnterior = CDate(TFecha_1.Text)
+                If _TipoTercero <> "" Then LTipoTercero.Text = _TipoTercero
+                If _CodTercero <> "" Then
+                    TTercero.Text = _CodTercero
+                    TCentro.Text = _CodCentro
+                    _ClEvT.ColocaTercero(False)
+                End If
+                If CoDivisa.SelectedIndex < 0 AndAlso CoDivisa.Items.Count > 0 Then CoDivisa.SelectedIndex = 0
+            End If
+            Rellenar()
+            _Inicializado = True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        Finally
+            _Rellenando = False
+        End Try
+    End Sub
+
+    Private Sub FAlbVEditar_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        _FormularioActivado = True
+    End Sub
+
+    Private Sub FAlbVEditar_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F3 AndAlso TSB_Grabar.Visible AndAlso TSB_Grabar.Enabled Then
+            e.Handled = True
+            TSB_Grabar_Click(TSB_Grabar, EventArgs.Empty)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Editing needs PEDV_EDITAR for an order and ALBV_EDITAR for a delivery note.
+    ''' </summary>
+    Private Function TienePermisosEditar() As Boolean
+        Return _core.Permisos.TienePermisos(If(_EsPedido, "PEDV", "ALBV") & "_EDITAR", False)
+    End Function
+
+    ''' <summary>
+    ''' The header needs a third-party type and code and valid dates before it is saved.
+    ''' </summary>
+    Private Function ComprobarDatos() As Boolean
+        If LTipoTercero.Text = "" Then
+            MsgBox("Indique el tipo de tercero")
+            Return False
+        End If
+        If TTercero.Text = "" Then
+            MsgBox("Indique el " & LLTercero.Text.ToLower)
+            TTercero.Focus()
+            Return False
+        End If
+        If Not IsDate(TFecha_0.Text) OrElse Not IsDate(TFecha_1.Text) Then
+            MsgBox("Fecha incorrecta")
+            TFecha_1.Focus()
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Locks or frees the third party and centre of the document.
+    ''' </summary>
+    Private Function PermitirCliente(permitir As Boolean) As Boolean
+        BTipoTercero.Enabled = permitir
+        TTercero.Enabled = permitir
+        BTercero.Visible = permitir
+        TCentro.Enabled = permitir
+        BCentro.Visible = permitir
+        Return True
+    End Function
 End Class
