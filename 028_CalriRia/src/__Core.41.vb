@@ -42,31 +42,6 @@ Partial Public Class __Core
                 Private _Tarifa As String
                 Private mvarFormaPago As String
                 Private mvarDiaPago As String
-
-                Public Sub New(core_ As __Core)
-                    _core = core_
-                End Sub
-
-                ''' <summary>
-                ''' Tariff, payment form and payment day of the last partner placed.
-                ''' </summary>
-                Public ReadOnly Property Tarifa As String
-                    Get
-                        Return _Tarifa
-                    End Get
-                End Property
-
-                Public ReadOnly Property FormaPago As String
-                    Get
-                        Return mvarFormaPago
-                    End Get
-                End Property
-
-                Public ReadOnly Property DiaPago As String
-                    Get
-                        Return mvarDiaPago
-                    End Get
-                End Property
                 ''' <summary>
                 ''' Activa los eventos para mostrar el nombre del tercero y centro
                 ''' </summary>
