@@ -295,7 +295,7 @@ Partial Public Class ClXtraEditors
                         _ElementoActual = Campo
                         If Not _LInfoCampo Is Nothing Then
                             Dim InfoCampo As String
-                            With Me.Item(Campo)
+                            With Me(Campo)
                                 InfoCampo = "[" & Campo.ToString & "] " & .campo
                                 If .tipoBasico = SL.Datos.TiposBasicos.Bool Then
                                     InfoCampo &= " (bool)"
@@ -389,9 +389,9 @@ Partial Public Class ClXtraEditors
         Protected Friend Overridable Sub Control_Leave(sender As Object, e As EventArgs)
             Try
                 'si hay un {{}} en el sql, semejante a un control actual -> lo realizamos
-                Dim Campo As String = Me.Item(ElementoActual).campo.ToUpper
+                Dim Campo As String = Me(ElementoActual).campo.ToUpper
                 For i As Integer = 0 To NumeroCampos - 1
-                    Dim s As String = Me.Item(i).sql
+                    Dim s As String = Me(i).sql
                     If s <> "" Then
                         If InStr(s.ToUpper, "{{" & Campo & "}}") <> 0 Then
                             ColocaValorCampo(i)

@@ -11,8 +11,6 @@ Partial Public Class ClXtraEditors
 
     Partial Public Class Layout
 
-        Protected Friend _ColorModificado As Color = System.Drawing.Color.BlueViolet
-
         '-Almaceno las cadenas de caracteres de la nomenclatura de los campos separados por comas
 
         '/17/06/2021: Creo y mantengo la variable _vinculos hecha DataTable para mantener los vinculos a los controles que contengan información y que no vayan a estar dentro del layout

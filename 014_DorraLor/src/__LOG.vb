@@ -114,7 +114,7 @@ Public Class __Log
     ''' Por ejemplo, nombre de la tabla</param>
     ''' <param name="Id">Identificador del registro, por ejemplo, el id de networking, el Código, etc.</param>
     ''' <param name="Usuario">Usuario actual del sistema</param>
-    Public Function Registrar(Elemento As String, Id As String, Accion As String, Usuario As String, Observacion As String) As Boolean
+    Public Function Registrar(Elemento As String, Id As String, Accion As String, Optional Usuario As String = "", Optional Observacion As String = "") As Boolean
 
         If StrDB.Conectar Then
 
