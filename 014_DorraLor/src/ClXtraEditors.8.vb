@@ -97,7 +97,7 @@ Partial Public Class ClXtraEditors
                     IdBarraLayout = "R_Row_" & Nombre & SufijoNombre
                 End If
 
-                BarraMenus = New SW.__XtraBar(BarraMenu.Manager, IdBarraLayout, "{UserProgramData}", False, False, True)
+                BarraMenus = New __XtraBar(BarraMenu.Manager, IdBarraLayout, "{UserProgramData}", False, False, True)
 
                 '-Comienzo la actualización de la barra
                 BarraMenu.Manager.BeginUpdate()
@@ -233,9 +233,9 @@ Partial Public Class ClXtraEditors
                 If TypeOf (edt) Is DevExpress.XtraEditors.CheckEdit Then
                     ' Converting True to a number in VB gives -1, so Math.Abs maps checked to "1"
                     ' and unchecked to "0".
-                    valor = Math.Abs(CType(edt, DevExpress.XtraEditors.CheckEdit).Checked).ToString
+                    valor = Math.Abs(CInt(CType(edt, DevExpress.XtraEditors.CheckEdit).Checked)).ToString
                 ElseIf TypeOf (edt) Is DevExpress.XtraEditors.CheckButton Then
-                    valor = Math.Abs(CType(edt, DevExpress.XtraEditors.CheckButton).Checked).ToString
+                    valor = Math.Abs(CInt(CType(edt, DevExpress.XtraEditors.CheckButton).Checked)).ToString
                 Else
                     valor = edt.Text
                 End If
