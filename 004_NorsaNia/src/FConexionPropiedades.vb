@@ -5,7 +5,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraGrid
 Imports DevExpress.Utils
-Imports WindowLayer
+Imports SW
 
 
 Public Class FConexionPropiedades
@@ -90,7 +90,7 @@ Public Class FConexionPropiedades
             End If
 
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
 
     End Sub
@@ -146,7 +146,7 @@ Public Class FConexionPropiedades
 
                         LVistas.Text = .Info.NumeroVistas().ToString & " vistas"
 
-                        If _cnx.TipoConexion(__Conexion.BasesDeDatos.Principal) = SlDatabase.TiposConexion.MSSQL Then
+                        If _cnx.TipoConexion(__Conexion.BasesDeDatos.Principal) = SL.__DB.TiposConexion.MSSQL Then
 
                             'Servidor SQL
 
@@ -170,7 +170,7 @@ Public Class FConexionPropiedades
 
         Catch ex As Exception
 
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
 
         End Try
 
@@ -196,7 +196,7 @@ Public Class FConexionPropiedades
 
         Catch ex As Exception
 
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
 
         End Try
 
@@ -211,7 +211,7 @@ Public Class FConexionPropiedades
 
         Catch ex As Exception
 
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
 
         End Try
 
@@ -241,7 +241,7 @@ Public Class FConexionPropiedades
 
         Catch ex As Exception
 
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
 
         End Try
 
@@ -256,7 +256,7 @@ Public Class FConexionPropiedades
 
         Catch ex As Exception
 
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
 
         End Try
 
@@ -270,7 +270,7 @@ Public Class FConexionPropiedades
 
         Catch ex As Exception
 
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
 
         End Try
 
@@ -284,7 +284,7 @@ Public Class FConexionPropiedades
 
         Catch ex As Exception
 
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
 
         End Try
 
@@ -331,7 +331,7 @@ Public Class FConexionPropiedades
 
         Catch ex As Exception
 
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
 
         End Try
 
@@ -347,7 +347,7 @@ Public Class FConexionPropiedades
 
         Catch ex As Exception
 
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
 
         End Try
 

@@ -1,5 +1,5 @@
 Imports DevExpress.XtraBars
-Imports WindowLayer
+Imports SW
 Imports StrLib
 
 Partial Public Class FMaestro
@@ -52,7 +52,7 @@ Partial Public Class FMaestro
 
         Catch ex As Exception
             ' Errors are reported here instead of propagating, so the popup still opens.
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -111,7 +111,7 @@ Partial Public Class FMaestro
             End If
             _maestro.WinDefinirStrInformes("", formularioPadre)
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
 
     End Sub

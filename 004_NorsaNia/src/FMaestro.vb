@@ -5,7 +5,7 @@ Imports System.Drawing.Printing
 Imports DorraLor
 Imports StrLib
 Imports SL
-Imports WindowLayer
+Imports SW
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FMaestro
@@ -103,7 +103,7 @@ Partial Class FMaestro
     ''' Assigning a new __Inactividad here moves every Handles clause on this field from the old
     ''' instance to the new one, and assigning Nothing detaches them.
     ''' </summary>
-    Friend WithEvents _inactividadSelectionChanged As WindowLayer.__Inactividad
+    Friend WithEvents _inactividadSelectionChanged As SW.__Inactividad
 
     Dim _excelerator As __Excelerator
     Dim _html As HtmlExporter

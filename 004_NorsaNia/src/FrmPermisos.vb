@@ -36,16 +36,16 @@ Public Class FrmPermisos
     ''' </summary>
     Private Sub FrmPermisos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BBI_Cerrar, WindowLayer.__Imagenes.ClavesSvgStr.Cerrar, Nothing, "{Images}")
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BCondederMas, WindowLayer.__Imagenes.ClavesSvgStr.Permiso_Conceder, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BConcederMenos, WindowLayer.__Imagenes.ClavesSvgStr.Permiso_Denegar, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BDenegarMenos, WindowLayer.__Imagenes.ClavesSvgStr.Permiso_Conceder, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BDenegarMas, WindowLayer.__Imagenes.ClavesSvgStr.Permiso_Denegar, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BConcederTodos, WindowLayer.__Imagenes.ClavesSvgStr.Permiso_Todos_Conceder, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BDenegarTodos, WindowLayer.__Imagenes.ClavesSvgStr.Permiso_Todos_Denegar, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BBI_Info, WindowLayer.__Imagenes.ClavesSvgStr.Info, Nothing, "{Images}")
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BSI_Herramientas, WindowLayer.__Imagenes.ClavesSvgStr.Extras, Nothing, "{Images}")
-            WindowLayer.__Imagenes.__ColocarImagenSvg(BBI_ComprobarEstructura, WindowLayer.__Imagenes.ClavesSvgStr.Herramientas, Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BBI_Cerrar, SW.__Imagenes.ClavesSvgStr.Cerrar, Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BCondederMas, SW.__Imagenes.ClavesSvgStr.Permiso_Conceder, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BConcederMenos, SW.__Imagenes.ClavesSvgStr.Permiso_Denegar, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BDenegarMenos, SW.__Imagenes.ClavesSvgStr.Permiso_Conceder, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BDenegarMas, SW.__Imagenes.ClavesSvgStr.Permiso_Denegar, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BConcederTodos, SW.__Imagenes.ClavesSvgStr.Permiso_Todos_Conceder, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BDenegarTodos, SW.__Imagenes.ClavesSvgStr.Permiso_Todos_Denegar, CType(2, DevExpress.XtraEditors.ImageLocation), Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BBI_Info, SW.__Imagenes.ClavesSvgStr.Info, Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BSI_Herramientas, SW.__Imagenes.ClavesSvgStr.Extras, Nothing, "{Images}")
+            SW.__Imagenes.__ColocarImagenSvg(BBI_ComprobarEstructura, SW.__Imagenes.ClavesSvgStr.Herramientas, Nothing, "{Images}")
 
             TAplicacion.Text = _identificacion.Aplicacion
             TEntorno.Text = _identificacion.Entorno
@@ -62,7 +62,7 @@ Public Class FrmPermisos
 
             Rellenar()
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -114,7 +114,7 @@ Public Class FrmPermisos
                 Return _strGridConcedidos.RellenaLista(sql)
             End If
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             Return False
         End Try
     End Function
@@ -133,7 +133,7 @@ Public Class FrmPermisos
                 Return _strGridUsuarios.RellenaLista(sql)
             End If
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             Return False
         End Try
     End Function
@@ -277,7 +277,7 @@ Public Class FrmPermisos
                 Return _strGridPerfiles.RellenaLista(sql)
             End If
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             Return False
         End Try
     End Function
@@ -294,7 +294,7 @@ Public Class FrmPermisos
                 Return _strGridRoles.RellenaLista(sql)
             End If
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             Return False
         End Try
     End Function
@@ -364,7 +364,7 @@ Public Class FrmPermisos
             End If
             Return Nothing
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             Return Nothing
         End Try
     End Function
@@ -397,7 +397,7 @@ Public Class FrmPermisos
             End If
             Return True
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             Return False
         Finally
             Rellenar()
@@ -420,7 +420,7 @@ Public Class FrmPermisos
             End If
             Return True
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             Return False
         End Try
     End Function
@@ -451,7 +451,7 @@ Public Class FrmPermisos
                       "Los permisos de un usuario, rol o perfil específico tienen prioridad sobre el permiso aplicado a TODOS."
             MsgBox(msg)
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -461,12 +461,12 @@ Public Class FrmPermisos
     Private Sub BBI_ComprobarEstructura_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_ComprobarEstructura.ItemClick
         Try
             If _identificacion.ComprobarEstructura(Nothing) Then
-                WindowLayer.Util.DarMensaje("OK")
+                SW.Util.DarMensaje("OK")
             Else
                 MsgBox("Hubo errores comprobando la estructura")
             End If
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 

@@ -1,5 +1,5 @@
-Imports DataLayer
-Imports WindowLayer
+Imports SL
+Imports SW
 Imports DevExpress.XtraBars
 Imports DorraLor
 Imports StrExtensiones
@@ -31,7 +31,7 @@ Public Class WorkflowManager
         End Get
     End Property
 
-    Public ReadOnly Property Db() As SwDatabase
+    Public ReadOnly Property Db() As SW.__DB
         Get
             ' Returns Nothing when there is no connection.
             If Me.Conexion Is Nothing Then
@@ -490,13 +490,13 @@ Public Class WorkflowManager
     ''' table and column names must stay in step with the names passed to the properties above and
     ''' with the ones used in the SQL. Findings go to listaLog when one is given.
     ''' </summary>
-    Shared Function __ComprobarEstructura(ByVal Db_ As SwDatabase, Optional listaLog As ListBox = Nothing) As Boolean
+    Shared Function __ComprobarEstructura(ByVal Db_ As SW.__DB, Optional listaLog As ListBox = Nothing) As Boolean
         Try
             Dim est = New __Estructura
             Dim tipoConexion = Db_.TipoConexion
             Dim schema = ""
             ' Only SQL Server gets the "dbo" schema. Other connection types keep an empty schema.
-            If schema = "" AndAlso tipoConexion = SlDatabase.TiposConexion.SQLServer Then
+            If schema = "" AndAlso tipoConexion = SL.__DB.TiposConexion.SQLServer Then
                 schema = "dbo"
             End If
             Dim db = Db_.Info.Database
@@ -624,7 +624,7 @@ Public Class WorkflowManager
             Dim errores = {""}
             Dim ok = est.ComprobarEstructura(Db_, errores)
             If listaLog IsNot Nothing Then
-                WindowLayer.Form.Control.List.AgregarLineas(listaLog, errores)
+                SW.Form.Control.List.AgregarLineas(listaLog, errores)
             End If
             Return ok
 

@@ -1,8 +1,8 @@
 Imports DorraLor.ClXtraEditors
 Imports StrLib
-Imports DataLayer
-Imports DataLayer.SlDatabase
-Imports WindowLayer.SwDatabase
+Imports SL
+Imports SL.__DB
+Imports SW.__DB
 Imports System.Windows.Forms
 Imports DorraLor
 
@@ -349,7 +349,7 @@ Partial Public Class __Maestro
 
     Catch ex As Exception
       ' After an error the function ends without a Return, so the caller gets DialogResult.None.
-      WindowLayer.Util.MostrarError(ex)
+      SW.Util.MostrarError(ex)
     Finally
       ' The form reference is dropped here, so WinForm_Edicion is Nothing outside this call; the
       ' after handlers get the form as an argument.
@@ -401,7 +401,7 @@ Partial Public Class __Maestro
       End If
 
     Catch ex As Exception
-      WindowLayer.Util.MostrarError(ex)
+      SW.Util.MostrarError(ex)
     Finally
       Me._WinForm_Edicion = Nothing
     End Try
@@ -548,7 +548,7 @@ Partial Public Class __Maestro
                                    Optional Campos As String = "",
                                    Optional Filtro As String = "",
                                    Optional ByRef Condi As String = "",
-                                   Optional ByRef CamposEvdebex As DataLayer.SlDatabase.__Info.EvdebexCampos() = Nothing,
+                                   Optional ByRef CamposEvdebex As SL.__DB.__Info.EvdebexCampos() = Nothing,
                                    Optional ByRef Titulo As String = "",
                                    Optional Subrutina_TextChanged As System.EventHandler = Nothing,
                                    Optional Subrutina_Enter As System.EventHandler = Nothing,
@@ -643,7 +643,7 @@ Partial Public Class __Maestro
 
       For n As Integer = 0 To CamposEvdebex.GetUpperBound(0)
 
-        Dim campoEvdebex As SlDatabase.__Info.EvdebexCampos = CamposEvdebex(n)
+        Dim campoEvdebex As SL.__DB.__Info.EvdebexCampos = CamposEvdebex(n)
         Dim Campo As String = campoEvdebex.campo
         Dim Grupo As DevExpress.XtraLayout.LayoutControlGroup = Nothing
 

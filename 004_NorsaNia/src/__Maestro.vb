@@ -1,6 +1,6 @@
 Option Strict Off
 
-Imports DataLayer.Datos
+Imports SL.Datos
 Imports StrExtensiones
 
 Partial Public Class __Maestro
@@ -47,7 +47,7 @@ Partial Public Class __Maestro
         End Get
     End Property
 
-    Public ReadOnly Property Database() As WindowLayer.SwDatabase
+    Public ReadOnly Property Database() As SW.__DB
         Get
             ' Fails with an explicit error instead of a null reference when there is no
             ' connection.
@@ -159,7 +159,7 @@ Partial Public Class __Maestro
     End Property
 
 
-    Public ReadOnly Property SQL() As DataLayer.SlDatabase.SqlCommands
+    Public ReadOnly Property SQL() As SL.__DB.SqlCommands
         Get
             Return Database.SQL
         End Get
@@ -704,7 +704,7 @@ Partial Public Class __Maestro
                 Dim v As String = VCad(codigo, ",")
 
                 If tablaPrefijo <> "" Then resp &= tablaPrefijo
-                Dim dataType As DataLayer.Datos.TiposBasicos
+                Dim dataType As SL.Datos.TiposBasicos
                 Database.Info.DimeDataType(Tabla, campo, dataType, 0, DtSchema, "", 0, 0, False, False, False, False)
                 ' Each value is formatted according to the column's type in the table schema.
                 resp &= campo & "=" & Database.SQL.FormateaValor(v, dataType)

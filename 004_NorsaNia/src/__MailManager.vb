@@ -45,7 +45,7 @@ Public Class __MailManager
     ''' Always resolves the principal database of the connection. It is asked for again on each
     ''' access rather than stored.
     ''' </summary>
-    Private ReadOnly Property db As WindowLayer.SwDatabase
+    Private ReadOnly Property db As SW.__DB
         Get
             Return _cnx.Db(__Conexion.BasesDeDatos.Principal)
         End Get
@@ -64,7 +64,7 @@ Public Class __MailManager
     ''' Returns False when db is Nothing, the connection fails or any step throws. Otherwise returns
     ''' what db.ComprobarEstructura reports.
     ''' </summary>
-    Public Shared Function __ComprobarEstructura(ByVal db As WindowLayer.SwDatabase, ByVal listaLog As System.Windows.Forms.ListBox) As Boolean
+    Public Shared Function __ComprobarEstructura(ByVal db As SW.__DB, ByVal listaLog As System.Windows.Forms.ListBox) As Boolean
         Try
             ' OrElse makes sure db.Conectar() only runs when db is not Nothing. Nothing is
             ' declared against a missing or unconnected database.
@@ -79,15 +79,15 @@ Public Class __MailManager
                 Return False
             End If
 
-            Dim estructura As New DataLayer.__Estructura
-            Dim tipoConexion As DataLayer.SlDatabase.TiposConexion = db.TipoConexion
+            Dim estructura As New SL.__Estructura
+            Dim tipoConexion As SL.__DB.TiposConexion = db.TipoConexion
             ' Stays empty for every connection type except SQL Server, which gets "dbo".
             Dim esquema As String = ""
 
             'Específico de BBDD
-            If esquema = "" AndAlso tipoConexion = DataLayer.SlDatabase.TiposConexion.SQLServer Then esquema = "dbo"
+            If esquema = "" AndAlso tipoConexion = SL.__DB.TiposConexion.SQLServer Then esquema = "dbo"
 
-            Dim t As DataLayer.__Estructura.EstructuraTabla
+            Dim t As SL.__Estructura.EstructuraTabla
             ' Every table is declared with extra set to Nothing. It is reset before each
             ' IncrementarTablas call so that no table receives a value left over from the previous
             ' one.
@@ -203,7 +203,7 @@ Public Class __MailManager
         Catch ex As Exception
             ' Any exception, including one raised by the declarations above, is shown to the user
             ' and turned into False.
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             __ComprobarEstructura = False
         End Try
     End Function

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports WindowLayer.SwDatabase
+Imports SW.__DB
 Imports StrExtensiones.Extensiones
 
 ''' <summary>
@@ -83,7 +83,7 @@ Public Class __Menu
 
             Return Nothing
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             Return Nothing
         End Try
     End Function
@@ -150,7 +150,7 @@ Public Class __Menu
             End If
             Return True
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
     End Function
 End Class

@@ -1,8 +1,8 @@
 Imports DorraLor.ClXtraEditors
 Imports StrExtensiones.Extensiones
-Imports DataLayer
-Imports DataLayer.Dibujo
-Imports WindowLayer
+Imports SL
+Imports SL.Dibujo
+Imports SW
 
 ''' <summary>
 ''' Draws a workflow diagram into a host control and handles zoom, run navigation, step selection
@@ -358,7 +358,7 @@ Public Class __WF_Dibujo
 
     Protected Friend Function Dibujar(g As Graphics) As Boolean
         Try
-            Dim dib = New DataLayer.Dibujo.__Dibujo(g, Vista, __Dibujo.Dispositivos.Pantalla)
+            Dim dib = New SL.Dibujo.__Dibujo(g, Vista, __Dibujo.Dispositivos.Pantalla)
 
             ' Without a workflow only a blank background is drawn.
             If _IdWF = 0 Then
@@ -459,7 +459,7 @@ Public Class __WF_Dibujo
     Private Sub PictWF_MouseDown(sender As Object, e As MouseEventArgs)
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
-                WindowLayer.Form.Control.__Menu.__PopUp(_p, ContextMenuStep, e.X, e.Y)
+                SW.Form.Control.__Menu.__PopUp(_p, ContextMenuStep, e.X, e.Y)
                 Exit Sub
             End If
 

@@ -1,9 +1,9 @@
 Imports StrConfig.BBDD.Conexion
 Imports StrConfig.BBDD.Maestro
 Imports StrExtensiones
-Imports DataLayer
-Imports WindowLayer.Util
-Imports WindowLayer
+Imports SL
+Imports SW.Util
+Imports SW
 
 ''' <summary>
 ''' Hereda el acceso a datos del padre __Maestro
