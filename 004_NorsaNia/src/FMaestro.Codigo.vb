@@ -15,6 +15,7 @@ Partial Public Class FMaestro
 
     Public Sub New(maestro_ As __Maestro, Optional filtro_ As String = "")
         InitializeComponent()
+        Disponer()
         _maestro = maestro_
         _filtro = If(filtro_, "")
         _ControlesGuardar = New List(Of Control)
@@ -26,6 +27,28 @@ Partial Public Class FMaestro
         _barras = New DorraLor.__XtraBar(BarManager1, "M_" & maestro_.NombreMaestro, "{UserProgramData}", False, False, False)
         _StrGrid = New XtraGridManager(GrLista, maestro_.Database, "M_" & maestro_.NombreMaestro, "")
         Text = maestro_.DescripcionMaestro
+    End Sub
+
+    ''' <summary>Places the panels: the filters on top, the list filling the rest, groups, links and workflows beside it.</summary>
+    Private Sub Disponer()
+        ClientSize = New Size(900, 600)
+        PanelTop.Dock = DockStyle.Top
+        PanelTop.Height = 36
+        PanelTopGrupos.Dock = DockStyle.Top
+        PanelTopGrupos.Height = 30
+        For Each c As Control In {SplitCGrupos, GridGrupos, SplitCVinculos, SplitCWF, GrLista}
+            c.Dock = DockStyle.Fill
+        Next
+        SplitCGrupos.BringToFront()
+        LTipoGrupo.Location = New Point(5, 8)
+        CoGruposTipo.SetBounds(60, 5, 135, 20)
+        Dim x As Integer = 5
+        For Each c As Control In {ChVerGrupos, ChVerVinculos, ChVerWF}
+            c.SetBounds(x, 8, 90, 20)
+            x += 95
+        Next
+        GrFiltroFecha.SetBounds(x, 2, 330, 32)
+        LListaDefecto.Location = New Point(x + 340, 10)
     End Sub
 
 #Region "Propiedades"
@@ -882,6 +905,18 @@ Partial Public Class FMaestro
     Private Sub BBI_Excelerator_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BBI_Excelerator.ItemClick
         If _excelerator Is Nothing Then _excelerator = New __Excelerator(_maestro.Conexion)
         _excelerator.WinPantallaMaestro(MdiParent, FiltroMaestro)
+    End Sub
+
+    Private Sub BBI_Html_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BBI_Html.ItemClick
+        Try
+            Using d As New SaveFileDialog With {.Filter = "HTML|*.html", .FileName = _maestro.NombreMaestro & ".html"}
+                If d.ShowDialog(Me) <> DialogResult.OK Then Return
+                If _html Is Nothing Then _html = New HtmlExporter(_maestro.Conexion)
+                _html.Exportar(_maestro.DescripcionMaestro, _StrGrid.DimeDV().ToTable, d.FileName)
+            End Using
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
     End Sub
 
     Private Sub BBI_Informes_ItemClick_(sender As Object, e As ItemClickEventArgs) Handles BBI_Informes.ItemClick

@@ -35,9 +35,12 @@ Public Class __WF_EvdebexJoin
         For Each r As DataRow In dt.Rows
             Dim xi As Single = CSng(SL.__DB.__A_Double(r("XI"))), yi As Single = CSng(SL.__DB.__A_Double(r("YI")))
             Dim xf As Single = CSng(SL.__DB.__A_Double(r("XF"))), yf As Single = CSng(SL.__DB.__A_Double(r("YF")))
-            dib.Flecha(xi, yi, xf, yf, Color.DarkBlue)
-            Dim v As String = SL.__DB.__A_Texto(r("Valor"))
-            If v <> "" Then dib.Texto(v, (xi + xf) / 2, (yi + yf) / 2)
+            Dim x1, y1, x2, y2 As Single
+            dib.vista.Tr_W2D_SCREEN(xi, yi, x1, y1)
+            dib.vista.Tr_W2D_SCREEN(xf, yf, x2, y2)
+            Using pluma As New Pen(Color.DarkBlue, 2)
+                SL.Dibujo.DibujaFlecha(dib.superficie, pluma, x1, y1, x2, y2, 10, SL.__DB.__A_Texto(r("Valor")), dib.fuenteDefecto)
+            End Using
         Next
         Return True
     End Function

@@ -98,8 +98,13 @@ Public Class __WF_EvdebexStep
             Dim id As Integer = Database.A_Integer(r("IdStep"))
             Dim color As Color = Color.LightGray
             If estados.ContainsKey(id) Then color = If(estados(id), Color.LightGreen, Color.Orange)
-            dib.Circulo(CSng(SL.__DB.__A_Double(r("X_cm"))), CSng(SL.__DB.__A_Double(r("Y_cm"))), Radio(r), color, If(id = idStepSeleccionado, 3.0F, 1.0F))
-            dib.Texto(r("Nombre").ToString, CSng(SL.__DB.__A_Double(r("X_cm"))), CSng(SL.__DB.__A_Double(r("Y_cm"))))
+            Dim x As Single = CSng(SL.__DB.__A_Double(r("X_cm"))), y As Single = CSng(SL.__DB.__A_Double(r("Y_cm"))), rad As Single = Radio(r)
+            Dim xs, ys As Single
+            dib.vista.Tr_W2D_SCREEN(x, y, xs, ys)
+            Using relleno As New SolidBrush(color), pluma As New Pen(Color.Black, If(id = idStepSeleccionado, 3.0F, 1.0F))
+                SL.Dibujo.DibujaCirculo(dib.superficie, pluma, xs, ys, rad * dib.vista.Escala, relleno)
+            End Using
+            dib.TextoW2D(r("Nombre").ToString, x - rad, y, Brushes.Black)
         Next
         Return True
     End Function
