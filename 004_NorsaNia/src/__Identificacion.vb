@@ -3,7 +3,7 @@
 ''' was authenticated (password in the users table or the Active Directory domain), whom he
 ''' impersonates, and the permissions granted or denied to users, profiles and roles.
 ''' </summary>
-Public Class __Identificacion
+Partial Public Class __Identificacion
 
     ''' <summary>Tables and fields of users and profiles, as the programs describe them.</summary>
     Public Structure EvdebexIdentificacion__OLD
@@ -57,12 +57,12 @@ Public Class __Identificacion
 
     Private ReadOnly _db As SW.__DB
     Private ReadOnly _d As EvdebexIdentificacion__OLD
-    Private ReadOnly _config As Object
+    Private ReadOnly _config As StrConfig.__Config
     Private ReadOnly _usuario As New EvdebexUsuario
     Private _perfil As String = ""
     Private _idPerfil As Integer
     Private _permisosEntidades As __PermisosEntidades
-    Private ReadOnly _cachePermisos As New Dictionary(Of String, DataTable)(StringComparer.OrdinalIgnoreCase)
+    Private _cachePermisos As New Dictionary(Of String, DataTable)(StringComparer.OrdinalIgnoreCase)
 
     Public Property IdEntorno As Integer
     Public Property Entorno As String = ""
@@ -76,7 +76,7 @@ Public Class __Identificacion
     ''' Reads the user of d from its table. With a password (or a domain) the user is authenticated
     ''' against it; a user given without password is taken as signed in by the program.
     ''' </summary>
-    Public Sub New(dbSistema As SW.__DB, d As EvdebexIdentificacion__OLD, Optional config As Object = Nothing)
+    Public Sub New(dbSistema As SW.__DB, d As EvdebexIdentificacion__OLD, Optional config As StrConfig.__Config = Nothing)
         _db = dbSistema
         _d = d
         _config = config
@@ -102,7 +102,7 @@ Public Class __Identificacion
         End Get
     End Property
 
-    Public ReadOnly Property Config As Object
+    Public ReadOnly Property Config As StrConfig.__Config
         Get
             Return _config
         End Get

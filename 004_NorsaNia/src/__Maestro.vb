@@ -533,7 +533,7 @@ Partial Public Class __Maestro
         End Get
     End Property
 
-    Public ReadOnly Property AliasTabla(ConPunto As Boolean) As String
+    Public ReadOnly Property AliasTabla(Optional ConPunto As Boolean = False) As String
         Get
             If _masterData.AliasTabla = "" Then
                 Return ""

@@ -1,0 +1,94 @@
+' The master framework: a small master of customers defined with Crear_DD, maintained through
+' __Maestro and its list screen FMaestro.
+Public Class MaestroTests
+
+    <Fact>
+    Public Sub MantenerUnMaestro_NuevoEditarAnularClonarBorrar()
+        Using b As New Base
+            Dim m = b.Clientes
+            Dim id As Integer = CInt(m.Nuevo({"Codigo", "Nombre"}, {"C001", "Uno"}))
+            Assert.Equal("Uno", m.DimeNombre("C001"))
+            Assert.Equal("ana", m.ValorCampo_s(id, "UsuarioCrea"))
+            Assert.True(m.Actualizar(id, {"Nombre"}, {"Uno bis"}))
+            Assert.Equal("Uno bis", m.DimeNombre(id))
+            Assert.Equal("ana", m.ValorCampo_s("C001", "UsuarioModifica"))
+            Dim idClon As Integer = CInt(m.Clonar("C001", "C002"))
+            Assert.Equal("Uno bis", m.DimeNombre("C002"))
+            Assert.NotEqual(id, idClon)
+            Assert.True(m.Anular("C002"))
+            Assert.Equal(1, m.DataTable("*", "{OmitirAnulados}").Rows.Count)
+            Assert.True(m.Activar("C002"))
+            Assert.True(m.Borrar(idClon))
+            Assert.False(m.Existe("C002", False))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM G_Maestros WHERE Elemento='Clientes' AND Accion='Borrar'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaPantallaDelMaestroListaYFiltra()
+        Using b As New Base
+            b.Clientes.Nuevo({"Codigo", "Nombre"}, {"C001", "Ferretería"})
+            b.Clientes.Nuevo({"Codigo", "Nombre"}, {"C002", "Panadería"})
+            b.Clientes.Nuevo({"Codigo", "Nombre"}, {"C003", "Pescadería"})
+            b.Clientes.Anular("C003")
+            Dim f As FMaestro = b.Clientes.WinForm_Maestro(Nothing, "")
+            Assert.True(f.FormularioRecienCreado)
+            Assert.True(f.CargarFormulario())
+            Assert.Equal(2, f.StrGrid.DimeDT.Rows.Count)
+            f.FiltroBusqueda = "Nombre LIKE 'Pan%'"
+            f.RellenaLista(True)
+            Assert.Equal("C002", f.DimeCodigoSeleccionado())
+            Assert.Same(f, b.Clientes.WinForm_Maestro(Nothing, ""))
+            Assert.False(f.FormularioRecienCreado)
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnMaestroSinPermisoNoCreaNiBorra()
+        Using b As New Base
+            b.Cnx.Identificacion.AsignarPermiso("Clientes", "Borrar", 0, "M_Clientes", __PermisosEntidades.TiposEntidades.Usuarios, 0, "ana", True)
+            b.Cnx.Identificacion.AsignarPermiso("Clientes", "Crear", 0, "M_Clientes", __PermisosEntidades.TiposEntidades.Perfiles, -1, "*", True)
+            b.Cnx.Identificacion.AsignarPermiso("Clientes", "Crear", 0, "M_Clientes", __PermisosEntidades.TiposEntidades.Usuarios, 0, "ana", False)
+            Dim m = b.NuevoMaestroClientes()
+            Assert.False(m.TienePermiso(__Maestro.Acciones.Borrar))
+            ' The user's own row wins over the row for every profile.
+            Assert.True(m.TienePermiso(__Maestro.Acciones.Crear))
+            Dim id As Integer = CInt(m.Nuevo({"Codigo", "Nombre"}, {"C001", "Uno"}))
+            Assert.False(m.Borrar(id))
+            Assert.True(m.Existe(id, False))
+            ' Another user of the same profile gets the row for all profiles.
+            Dim luis = b.Identificacion("luis").PermisosMaestro("Clientes")
+            Assert.False(luis.crear)
+            Assert.True(luis.borrar)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CondicionYCodigos()
+        Using b As New Base
+            Dim m = b.Clientes
+            Assert.Equal("Codigo='C''1'", m.Condicion("C'1"))
+            Assert.Equal("IdCliente=7", m.Condicion(7))
+            Assert.Equal("000001", m.NuevoCodigo())
+            m.Nuevo({"Codigo", "Nombre"}, {"A009", "x"})
+            Assert.Equal("A010", m.NuevoCodigo())
+            Assert.Throws(Of Exception)(Sub() m.ActualizarRegistro_C("", {"Nombre"}, {"y"}))
+            Assert.Throws(Of Exception)(Sub() m.ActualizarRegistro_C("0=0", {"Nombre"}, {"y"}, Nothing, "", False, False, True, 0 + 0.5))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OrdenDentroDelGrupo()
+        Using b As New Base
+            b.Sql("CREATE TABLE T_Lineas (Pedido VARCHAR(10), Linea VARCHAR(10), Orden INT)")
+            Dim m As New __Maestro(b.Cnx, "Lineas", __Maestro.Crear_DD("T_Lineas", "L", "", "Pedido,Linea", "", "", "", "", "", "", "", "", False, 0))
+            m.CampoOrden = "Orden"
+            b.Sql("INSERT INTO T_Lineas VALUES ('P1','a',5)") : b.Sql("INSERT INTO T_Lineas VALUES ('P1','b',2)") : b.Sql("INSERT INTO T_Lineas VALUES ('P1','c',2)")
+            Assert.True(m.AumentarOrden("P1,b"))
+            Assert.Equal("a:3,b:2,c:1", b.Valor("SELECT GROUP_CONCAT(Linea || ':' || Orden) FROM (SELECT Linea, Orden FROM T_Lineas ORDER BY Linea)"))
+            Assert.False(m.ReducirOrden("P1,c"))
+        End Using
+    End Sub
+
+End Class
