@@ -77,7 +77,7 @@ Partial Public Class FMaestro
                 Return
             End If
 
-            Dim formularioPadre As Form
+            Dim formularioPadre As System.Windows.Forms.Form
             ' Without a parent form, Nothing is passed as the owner.
             If Me.ParentForm Is Nothing Then
                 formularioPadre = Nothing

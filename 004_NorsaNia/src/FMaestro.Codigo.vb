@@ -755,7 +755,7 @@ Partial Public Class FMaestro
                                            _maestro.TienePermiso(__Maestro.Acciones.BorrarVinculos))
             End If
             If clave <> "" AndAlso clave <> "0" Then
-                _vinculos.Numero = Left(clave, 50)
+                _vinculos.Numero = Strings.Left(clave, 50)
                 _vinculos.GeneraControles(SplitCVinculos.Panel2)
                 _vinculos.CargarMenu(_vinculos.Numero)
                 BSI_Vinculos.Caption = _vinculos.NumeroDocumentosVinculados() & " vínculos"

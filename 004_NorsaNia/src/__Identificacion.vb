@@ -272,10 +272,10 @@ Partial Public Class __Identificacion
         If dt Is Nothing Then Return True
         Dim filas = dt.Rows.Cast(Of DataRow).Where(Function(r) If(idElemento <> 0, SL.__DB.__A_Integer(r("IdElemento")) = idElemento, SL.__DB.__A_Texto(r("Elemento")) = elemento)).ToList
         If filas.Count = 0 Then Return True
-        Dim mejor As DataRow = Nothing, prioridad As Integer = -1
+        Dim mejor As DataRow = Nothing, mejorPrioridad As Integer = -1
         For Each r As DataRow In filas
             Dim p As Integer = Prioridad(r)
-            If p > prioridad Then prioridad = p : mejor = r
+            If p > mejorPrioridad Then mejorPrioridad = p : mejor = r
         Next
         If mejor Is Nothing Then Return False
         Return Not SL.__DB.__A_Boolean(mejor("Denegado"))

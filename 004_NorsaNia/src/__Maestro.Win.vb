@@ -89,6 +89,17 @@ Partial Public Class __Maestro
     End Function
 
     ''' <summary>
+    ''' Opens the report designer (StrInformes, DrameZa.exe in the program's folder) to define the
+    ''' reports of the master, on the report given when there is one.
+    ''' </summary>
+    Public Function WinDefinirStrInformes(Optional codigoInforme As String = "", Optional formPadre As Form = Nothing) As Boolean
+        Dim programa As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "DrameZa.exe")
+        If Not IO.File.Exists(programa) Then Throw New IO.FileNotFoundException("No se encuentra el diseñador de informes", programa)
+        Process.Start(programa, If(codigoInforme = "", "", "-I:" & codigoInforme))
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Fills the grid with the list of the master: the SQL of the chosen listing or the default
     ''' fields of the table, with the voided filter, the caller's condition, the row-level
     ''' condition and the group chosen. The text filter is applied to the loaded rows.

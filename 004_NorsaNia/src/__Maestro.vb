@@ -159,7 +159,7 @@ Partial Public Class __Maestro
     End Property
 
 
-    Public ReadOnly Property SQL() As SL.__DB.SqlCommands
+    Public ReadOnly Property SQL() As SL.__DB.__SQL
         Get
             Return Database.SQL
         End Get
