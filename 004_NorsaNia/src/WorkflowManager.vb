@@ -533,6 +533,9 @@ Public Class WorkflowManager
                 .IncrementarCampos(tipoConexion, "HorasEspera", "INT", 0, 0, 0, False, "", True, False, False, "", "", "")
                 .IncrementarCampos(tipoConexion, "Condicion", "TEXT", 0, 0, 0, False, "", True, False, False, "", "", "")
                 .IncrementarCampos(tipoConexion, "SaltarSiNoCumple", "BIT", 0, 0, 0, False, "", True, False, False, "", "", "")
+                .IncrementarCampos(tipoConexion, "IdUsuario", "INT", 0, 0, 0, False, "", True, False, False, "", "", "")
+                .IncrementarCampos(tipoConexion, "IdPerfil", "INT", 0, 0, 0, False, "", True, False, False, "", "", "")
+                .IncrementarCampos(tipoConexion, "IdRol", "INT", 0, 0, 0, False, "", True, False, False, "", "", "")
 
                 .IncrementarCampos(tipoConexion, "X_cm", "DECIMAL", 0, 8, 2, False, "", True, False, False, "", "", "")
                 .IncrementarCampos(tipoConexion, "Y_cm", "DECIMAL", 0, 8, 2, False, "", True, False, False, "", "", "")

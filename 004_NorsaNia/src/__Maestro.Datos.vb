@@ -226,7 +226,7 @@ Partial Public Class __Maestro
     ''' the code when the master has no Id field); Nothing when it was not created.
     ''' </summary>
     Public Overridable Function Nuevo(Campos() As String, Valores() As Object, Optional Comprobaciones() As String = Nothing) As Object
-        If Not TienePermiso(Acciones.Crear, True) Then Return Nothing
+        If Not TienePermiso(Acciones.Crear) Then Return Nothing
         Dim c() As String = If(Campos Is Nothing, New String() {}, CType(Campos.Clone, String()))
         Dim v() As Object = If(Valores Is Nothing, New Object() {}, CType(Valores.Clone, Object()))
         If Not OmitirLogCrear Then
@@ -282,7 +282,7 @@ Partial Public Class __Maestro
     Public Overridable Function ActualizarRegistro_C(condicionUnica As String, campos() As String, valores() As Object, Optional comprobaciones() As String = Nothing,
                                                       Optional ByRef instruccionSql As String = "", Optional noEjecutar As Boolean = False, Optional noComprobarPermisos As Boolean = False,
                                                       Optional grabarLog As Boolean = True, Optional numMaxRegistrosUpdate As Integer = 0) As Boolean
-        If Not noComprobarPermisos AndAlso Not TienePermiso(Acciones.Actualizar, True) Then Return False
+        If Not noComprobarPermisos AndAlso Not TienePermiso(Acciones.Actualizar) Then Return False
         If String.IsNullOrWhiteSpace(condicionUnica) Then Throw New Exception("Actualizar: condición vacía en " & NombreMaestro)
         If numMaxRegistrosUpdate > 0 Then
             Dim n As Integer = Database.DimeValorCampo_int("SELECT COUNT(*) FROM " & Tabla & " WHERE " & condicionUnica)
@@ -311,7 +311,7 @@ Partial Public Class __Maestro
 
     ''' <summary>Deletes the records that meet the condition. True when any was deleted.</summary>
     Public Overridable Function Borrar_C(CondicionUnica As String) As Boolean
-        If Not TienePermiso(Acciones.Borrar, True) Then Return False
+        If Not TienePermiso(Acciones.Borrar) Then Return False
         If String.IsNullOrWhiteSpace(CondicionUnica) Then Throw New Exception("Borrar: condición vacía en " & NombreMaestro)
         Dim dr As DataRow = DataRow_C(CondicionUnica, False)
         If Eventos IsNot Nothing AndAlso Eventos.ExistenEventos(TipoEvento, "BorrarAntes") Then Eventos.EjecutarEvento(TipoEvento, "BorrarAntes", dr)
@@ -326,7 +326,7 @@ Partial Public Class __Maestro
     ''' <summary>Marks a record as voided (void date and user). False when the master has no void date field.</summary>
     Public Function Anular_C(condicionUnica As String) As Boolean
         If CampoFechaAnulacion = "" Then Return False
-        If Not TienePermiso(Acciones.Anular, True) Then Return False
+        If Not TienePermiso(Acciones.Anular) Then Return False
         Dim c() As String = {CampoFechaAnulacion}
         Dim v() As Object = {Now}
         If CampoUsuarioAnulacion <> "" Then SL.__DB.__CV_Incrementar(c, v, CampoUsuarioAnulacion, UsuarioActual)
@@ -349,7 +349,7 @@ Partial Public Class __Maestro
     ''' <summary>Clears the void date and user of a record.</summary>
     Public Function Activar_C(condicionUnica As String) As Boolean
         If CampoFechaAnulacion = "" Then Return False
-        If Not TienePermiso(Acciones.Activar, True) Then Return False
+        If Not TienePermiso(Acciones.Activar) Then Return False
         Dim c() As String = {CampoFechaAnulacion}
         Dim v() As Object = {Nothing}
         If CampoUsuarioAnulacion <> "" Then SL.__DB.__CV_Incrementar(c, v, CampoUsuarioAnulacion, Nothing)
@@ -380,7 +380,7 @@ Partial Public Class __Maestro
     ''' one for masters with several). The Id and the audit fields are not copied.
     ''' </summary>
     Public Overridable Function Clonar(RegistroAClonar As DataRow, CodigoNuevo As String, Optional ByVal CamposForzados() As SL.__DB.CampoValor = Nothing) As Object
-        If Not TienePermiso(Acciones.Copiar, True) Then Return Nothing
+        If Not TienePermiso(Acciones.Copiar) Then Return Nothing
         Dim omitir As New List(Of String) From {CampoId, CampoUsuarioCrea, CampoFechaCrea, CampoUsuarioModifica, CampoFechaModifica, CampoUsuarioAnulacion, CampoFechaAnulacion}
         Dim c As New List(Of String), v As New List(Of Object)
         For Each col As DataColumn In RegistroAClonar.Table.Columns

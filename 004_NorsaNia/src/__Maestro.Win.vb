@@ -20,7 +20,7 @@ Partial Public Class __Maestro
     ''' forzarReinicio, or a new one.
     ''' </summary>
     Public Overridable Function WinForm_Maestro(Optional formPadre As Form = Nothing, Optional filtro As String = "", Optional forzarReinicio As Boolean = False) As FMaestro
-        If Not TienePermiso(Acciones.Ver, True) Then Throw New Exception("Sin permiso para ver " & NombreMaestro)
+        If Not TienePermiso(Acciones.Ver) Then Throw New Exception("Sin permiso para ver " & NombreMaestro)
         If _frmMaestro IsNot Nothing AndAlso Not _frmMaestro.IsDisposed AndAlso Not forzarReinicio Then
             _frmMaestro.FormularioRecienCreado = False
             Return _frmMaestro
@@ -56,6 +56,7 @@ Partial Public Class __Maestro
     ''' <summary>Asks for confirmation and deletes a record; errors are shown.</summary>
     Public Overridable Function BorrarWin(Codigo As String, Optional Preguntar As Boolean = True) As Boolean
         Try
+            If Not TienePermiso(Acciones.Borrar, True) Then Return False
             If Preguntar AndAlso MsgBox("¿Borrar " & DescripcionMaestro & " " & Codigo & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, NombreMaestro) <> MsgBoxResult.Yes Then Return False
             Return Borrar(Codigo)
         Catch ex As Exception
@@ -66,6 +67,7 @@ Partial Public Class __Maestro
 
     Public Overridable Function BorrarWin(Id As Integer, Optional Preguntar As Boolean = True) As Boolean
         Try
+            If Not TienePermiso(Acciones.Borrar, True) Then Return False
             If Preguntar AndAlso MsgBox("¿Borrar " & DescripcionMaestro & " (" & Id & ")?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, NombreMaestro) <> MsgBoxResult.Yes Then Return False
             Return Borrar(Id)
         Catch ex As Exception
@@ -77,6 +79,7 @@ Partial Public Class __Maestro
     ''' <summary>Asks for the new code and clones the record. Returns the new id or code, Nothing when cancelled.</summary>
     Public Overridable Function WinClonar(codigo As String, Optional ByRef codigoNuevo As String = "") As Object
         Try
+            If Not TienePermiso(Acciones.Copiar, True) Then Return Nothing
             If codigoNuevo = "" AndAlso CamposCodigo.Length > 0 Then
                 codigoNuevo = InputBox("Código del nuevo registro", "Clonar " & DescripcionMaestro, NuevoCodigo())
                 If codigoNuevo = "" Then Return Nothing

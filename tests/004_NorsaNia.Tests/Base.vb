@@ -14,7 +14,8 @@ Public Class Base
     Public Sub New(Optional usuario As String = "ana")
         Db = New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=.;database=N" & Guid.NewGuid.ToString("N"), "Pruebas")
         Assert.True(Db.Conectar())
-        Sql("CREATE TABLE S_Usuarios (Usuario VARCHAR(20) PRIMARY KEY, Descripcion VARCHAR(50), Perfil VARCHAR(20), Password VARCHAR(50), Administrador BIT)")
+        SW.Util.lanzarExcepcion = True
+        Sql("CREATE TABLE S_Usuarios (Usuario VARCHAR(20) PRIMARY KEY, Descripcion VARCHAR(50), Perfil VARCHAR(20), Password VARCHAR(50), Administrador BIT, FechaAnulacion DATETIME)")
         Sql("CREATE TABLE S_Perfiles (Perfil VARCHAR(20) PRIMARY KEY, Descripcion VARCHAR(50), FechaAnulacion DATETIME)")
         Sql("INSERT INTO S_Perfiles (Perfil, Descripcion) VALUES ('OFI', 'Oficina')")
         Sql("INSERT INTO S_Usuarios (Usuario, Descripcion, Perfil, Password, Administrador) VALUES ('ana', 'Ana', 'OFI', 'clave', 0)")
