@@ -144,7 +144,7 @@ Public Class __Menu
                     If item.Tag Is Nothing Then
                         __EliminarMenus(menu, tipo, item)
                     Else
-                        Dim tag = item.Tag.ToString() : If tag.Length > 5 Then If tag.Substring(0, 5) = "~" & tipo & "~@" Then items.Remove(item)
+                        Dim tag = item.Tag.ToString() : If tag.Length > 5 Then If tag.StartsWith("~" & tipo & "~@") Then items.Remove(item)
                     End If
                 Next
             End If
