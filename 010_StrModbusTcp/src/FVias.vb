@@ -23,6 +23,12 @@ Public Class FVias
         End Try
 
     End Sub
+
+    Private Sub FVias_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Its callers only hide the dialog (ShowDialog, never disposed), so the poll stops here;
+        ' else it reads on, and once the master is replaced it reports the old one's lost link.
+        Timer1.Enabled = False
+    End Sub
     Public Sub New(ByVal MBMaster As ModbusTCP.Master, Optional Via As Integer = 0, Optional CerrarAlMarcarVia As Boolean = False)
         InitializeComponent()
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
