@@ -4,16 +4,15 @@ Imports DevExpress.Data
 Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
-Imports LorvaRa.StrT
+Imports StrTrazabilidad.StrT
 Imports CalriRia.__Core
 Imports StrExtensiones
 
 
-Namespace LorvaRa
+Namespace StrTrazabilidad
 Partial Public Class FAlbVLista
     Inherits System.Windows.Forms.Form
 
-    Private _StrGrid As DorraLor.XtraGridManager
 
     ''' <summary>
     ''' Merges the selected closed sale notes into one new closed note. It checks that they share
@@ -49,7 +48,7 @@ Partial Public Class FAlbVLista
             _Sesion.Db.EjecutarSql("UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVCab & " SET ANULADO_POR=NULL WHERE ANULADO_POR=" & _Sesion.Db.SQL.PonComillas(UsuarioAgrup), False)
 
             Dim RegimenIva As String = ""
-            Pds = LorvaRa.StrT.Datos.Grid.Seleccion(_StrGrid)
+            Pds = StrTrazabilidad.StrT.Datos.Grid.Seleccion(_StrGrid)
             For Each Pd As String In Pds
                 If Pd <> "" Then
                     ' Each selected note is tagged with UsuarioAgrup. The summing query and the
