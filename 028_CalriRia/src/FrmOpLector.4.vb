@@ -81,7 +81,7 @@ Partial Public Class FrmOpLector
             End If
 
             'VERIFICAR SI ES PALET
-            palet = _core.empresa.ProduccionAgrupaciones.InterpretarCodigoPaletECM(Id)
+            palet = _core.SGI.LeerPalet(Id)
             ' An unchanged result means the code is not a pallet code. An empty result means the
             ' pallet could not be built. Any other value is processed again in place of the scan,
             ' without forced units.
@@ -554,7 +554,7 @@ Partial Public Class FrmOpLector
                         Return DesasignarDePedido(Id)
 
                     ElseIf LOperacion.Text = "DESASIGNAR PALET" Then
-                        If _core.empresa.ProduccionAgrupaciones.DesasignarAgrupacion(Id, SW.__Core.__Empresa.__ProduccionAgrupaciones.TipoAgrupaciones.Palet) Then
+                        If _core.empresa.ProduccionAgrupaciones.DesasignarAgrupacion(Id, __Core.__Empresa.__ProduccionAgrupaciones.TipoAgrupaciones.Palet) Then
                             DarInfo(True, "Desasignado el palet OK-" & infoLecturaInicial & Id) : Return True
                         End If
 
@@ -679,7 +679,7 @@ Partial Public Class FrmOpLector
                                         End If
                                     End If
 
-                                    Dim logist As __Logistica = __Logistica.__NuevaLogistica(_core, SW.__Core.__Empresa.__ProduccionElementos.tiposOrigen.Producto, f.z_Ean128CodArticulo, 0, f.z_Ean128Peso, f.z_Ean128Uds)
+                                    Dim logist As __Logistica = __Logistica.__NuevaLogistica(_core, __Core.__Empresa.__ProduccionElementos.tiposOrigen.Producto, f.z_Ean128CodArticulo, 0, f.z_Ean128Peso, f.z_Ean128Uds)
                                     Dim camsAct() As String = Nothing
                                     Dim valsAct() As Object = Nothing
                                     ' The SSCC is stored as COD_PALET for PT, ER and PL records
@@ -687,7 +687,7 @@ Partial Public Class FrmOpLector
                                     ' it by pallet or by box.
                                     If f.z_Ean128SSCC <> "" Then
                                         Select Case logist.TipoRegistro
-                                            Case SW.__Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.PT, SW.__Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.ER, SW.__Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.PL
+                                            Case __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.PT, __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.ER, __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.PL
                                                 _core.dbE.CV_Incrementar(camsAct, valsAct, "COD_PALET", f.z_Ean128SSCC)
                                             Case Else
                                                 _core.dbE.CV_Incrementar(camsAct, valsAct, "CODCAJA", f.z_Ean128SSCC)

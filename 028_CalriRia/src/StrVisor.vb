@@ -82,6 +82,11 @@ Partial Public Class StrVisor
     ''' </summary>
     Private _RellenandoLogistica As Boolean
 
+    ''' <summary>
+    ''' True once the scales have loaded (IniciarBasculas).
+    ''' </summary>
+    Private m As Boolean
+
 
 #End Region
 

@@ -114,18 +114,18 @@ Partial Public Class __Core
                         ' 12 books 12.
                         If Not logistica Is Nothing Then
                             Select Case logistica.TipoRegistro.ToString
-                                Case __Logistica.enumTipoRegistro.PL.ToString
+                                Case __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.PL.ToString
                                     uds_cajas = unidades
                                     If cantidadBarquetas <> 0 Then
                                         uds_cajas = UdsPiezas
                                     End If
-                                Case __Logistica.enumTipoRegistro.CJ.ToString
+                                Case __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.CJ.ToString
                                     uds_cajas = 1
-                                Case __Logistica.enumTipoRegistro.PZ.ToString
+                                Case __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.PZ.ToString
                                     uds_cajas = 0
-                                Case __Logistica.enumTipoRegistro.BQ.ToString
+                                Case __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.BQ.ToString
                                     uds_cajas = 0
-                                Case __Logistica.enumTipoRegistro.CT.ToString
+                                Case __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.CT.ToString
                                     uds_cajas = 0
                                 Case Else
                                     uds_cajas = 0

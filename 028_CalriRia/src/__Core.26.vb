@@ -57,6 +57,7 @@ Partial Public Class __Core
                     Manual
                     GenerarPicos
                     EmparejarImpares
+                    Seguimiento
                 End Enum
 
                 ''' <summary>

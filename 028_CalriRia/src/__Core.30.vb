@@ -19,6 +19,8 @@ Partial Public Class __Core
                     PL
                     CT
                     CR
+                    PT
+                    ER
                 End Enum
 
                 Public Function DimeTipoRegistro(ByVal tipo As String) As tiposRegistro

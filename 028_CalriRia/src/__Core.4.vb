@@ -442,10 +442,24 @@ Partial Public Class __Core
                 End Function
 
                 ''' <summary>
+                ''' Adds pieces and kg to the balance of an article in a location (TB_ALM_SALDOS), creating
+                ''' the row the first time. Negative amounts take them out.
+                ''' </summary>
+                Private Function CambiaSaldoAlmacen(codArticulo As String, ubicacion As String, piezas As Integer, neto As Double, id As String) As Boolean
+                    Dim condicion As String = "UBICACION=" & _core.dbE.SQL.PonComillas(ubicacion) & " AND COD_ARTICULO=" & _core.dbE.SQL.PonComillas(codArticulo)
+                    Dim v() As Object = _core.dbE.DimeValorCampos("SELECT PIEZAS,KG_NETO FROM TB_ALM_SALDOS WHERE " & condicion)
+                    If v Is Nothing Then
+                        Return _core.dbE.NuevoRegistro("TB_ALM_SALDOS", {"UBICACION", "COD_ARTICULO", "PIEZAS", "KG_NETO"}, {ubicacion, codArticulo, piezas, neto}) <> 0
+                    End If
+                    Return _core.dbE.Actualizar("TB_ALM_SALDOS", condicion, {"PIEZAS", "KG_NETO"}, {_core.dbE.A_Integer(v(0)) + piezas, _core.dbE.A_Double(v(1)) + neto})
+                End Function
+
+
+                ''' <summary>
                 ''' Records one TB_ALM_MOV row and changes the balance of both warehouses. Returns
                 ''' the Id used, or "" after showing the error.
                 ''' </summary>
-                Public Function NuevoMovAlmacen(ByVal Articulo As String, ByVal Tara As Double, ByVal Neto As Double, ByVal Origen As String, ByVal Destino As String, ByVal Piezas As Integer, ByVal Lote As String, ByVal Pedido As String, ByVal Albaran As String, ByVal Tercero As String, ByVal TipoMov As String, Optional ByRef FechaMov As Date = #12:00:00 AM#, Optional ByRef Id As String = "") As String
+                Public Function NuevoMovAlmacen(ByVal Articulo As String, ByVal Tara As Double, ByVal Neto As Double, ByVal Origen As String, ByVal Destino As String, ByVal Piezas As Integer, ByVal Lote As String, Optional ByVal Pedido As String = "", Optional ByVal Albaran As String = "", Optional ByVal Tercero As String = "", Optional ByVal TipoMov As String = "", Optional ByRef FechaMov As Date = #12:00:00 AM#, Optional ByRef Id As String = "") As String
                     Try
                         ' Without an Id, a number is taken from the "MA" counter for this company,
                         ' delegation and current year. For example, number 42 becomes

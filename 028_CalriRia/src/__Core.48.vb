@@ -332,6 +332,16 @@ Partial Public Class __Core
 				End Get
 			End Property
 			''' <summary>
+			''' The company is ECM when its code starts with ECM (its first three characters, as
+			''' the SGI warehouse import compares them).
+			''' </summary>
+			Public ReadOnly Property EsECM As Boolean
+				Get
+					Dim s As String = Codigo
+					Return s IsNot Nothing AndAlso s.Length >= 3 AndAlso s.Substring(0, 3).ToUpper = "ECM"
+				End Get
+			End Property
+			''' <summary>
 			''' Código de la empresa/dataArea
 			''' </summary>
 			Public Property Codigo As String

@@ -118,6 +118,9 @@ Partial Public Class __Core
                 Ticket = 13
                 CajaE2 = 14
                 Sin_definir = 15
+                Variables = 16
+                Recolocada = 17
+                InternaCaja = 18
             End Enum
 
             Public Function CargarDatoEtiquetadora(ByRef numeroEtiquetadora As Int32) As Boolean

@@ -534,6 +534,21 @@ Partial Public Class __Core
                 Return "TB_ELEM_PEDIDO"
             End Get
         End Property
+        Public ReadOnly Property Terceros As __Tabla
+            Get
+                Return New __Tabla("TB_TERCEROS")
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' A table of the company database by its name.
+        ''' </summary>
+        Public Class __Tabla
+            Public ReadOnly Property Nombre As String
+            Public Sub New(nombre_ As String)
+                Nombre = nombre_
+            End Sub
+        End Class
 #End Region
 
     End Class
