@@ -1,4 +1,3 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class StrVisor
     Inherits System.Windows.Forms.UserControl
 

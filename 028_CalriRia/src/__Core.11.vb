@@ -132,7 +132,7 @@ Partial Public Class __Core
                                 ' InputBox returns "" on Cancel, so the prompt repeats until it
                                 ' gets a series of 1 or 2 characters.
                                 While SerieALB = "" Or Len(SerieALB) > 2
-                                    SerieALB = InputBox("INTRODUZCA LA SERIE DEL ALBARÁN DE VENTA:", Default:=SeriePorDefecto)
+                                    SerieALB = InputBox("INTRODUZCA LA SERIE DEL ALBARÁN DE VENTA:", DefaultResponse:=SeriePorDefecto)
                                 End While
                             Else
                                 ' When unattended, the configured default is used, and "AA" when
@@ -405,7 +405,7 @@ Partial Public Class __Core
                         ' The prompt repeats while the number is 0 or negative, or is already used
                         ' in the same delegation, exercise and series.
                         While NuevoNumero <= 0
-                            NuevoNumero = Extensiones.A_Integer(InputBox("Nuevo número de albarán del pedido '" & CodPedido & "':", Default:=Numero))
+                            NuevoNumero = Extensiones.A_Integer(InputBox("Nuevo número de albarán del pedido '" & CodPedido & "':", DefaultResponse:=Numero))
                             ' Keeping the same number leaves the row untouched and returns True.
                             If NuevoNumero = Numero Then Return True
 
@@ -449,9 +449,9 @@ Partial Public Class __Core
                                 ' the existing value back.
                                 If TerceroInternoParam <> "*" And TerceroInternoParam <> "" Then
                                     If TipoTercero = "CI" Then
-                                        TerceroInterno = InputBox("Tercero interno que envía la mercancía:", Default:=TerceroInterno)
+                                        TerceroInterno = InputBox("Tercero interno que envía la mercancía:", DefaultResponse:=TerceroInterno)
                                     ElseIf TipoTercero = "PI" Then
-                                        TerceroInterno = InputBox("Tercero interno que recibe la mercancía:", Default:=TerceroInterno)
+                                        TerceroInterno = InputBox("Tercero interno que recibe la mercancía:", DefaultResponse:=TerceroInterno)
                                     End If
                                     If TerceroInterno <> "" Then CondicionTerceroInterno = ",TERCERO_INTERNO='" & Replace(TerceroInterno, "'", "''") & "'"
                                     Return CondicionTerceroInterno
@@ -469,9 +469,9 @@ Partial Public Class __Core
                         ' Only CI and PI are asked. Other types get no fragment, so the column is
                         ' not changed.
                         If TipoTercero = "CI" Then
-                            TerceroInterno = InputBox("Tercero interno que envía la mercancía:", Default:=TerceroInternoParam)
+                            TerceroInterno = InputBox("Tercero interno que envía la mercancía:", DefaultResponse:=TerceroInternoParam)
                         ElseIf TipoTercero = "PI" Then
-                            TerceroInterno = InputBox("Tercero interno que recibe la mercancía:", Default:=TerceroInternoParam)
+                            TerceroInterno = InputBox("Tercero interno que recibe la mercancía:", DefaultResponse:=TerceroInternoParam)
                         End If
 
                         If TerceroInterno <> "" Then CondicionTerceroInterno = ",TERCERO_INTERNO='" & Replace(TerceroInterno, "'", "''") & "'"

@@ -175,7 +175,7 @@ Partial Public Class __Core
             Public Function Nuevo_PT(ByVal logistica As __Logistica,
                                      ByVal fechaProduccion As Date,
                                      ByVal fechaEnvasado As Date, ByVal lote As Int64, ByVal lote2 As String,
-                                     ByVal estado As Estados,
+                                     Optional ByVal estado As Estados = Estados.Fresco,
                                      Optional ByVal ubicacion As String = "",
                                      Optional ByVal idDado As String = "",
                                      Optional ByVal campos As String() = Nothing, Optional ByVal valores As Object() = Nothing, Optional ByVal reagrupacion As String = "") As String

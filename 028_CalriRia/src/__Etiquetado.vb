@@ -121,30 +121,30 @@ Partial Public Class __Core
                                     ' file, and Bien reflects only the last write.
                                     Select Case Me._core.ParametroConfiguracion("ETI_CodificacionG")
                                         Case "UTF7"
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.UTF7)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.UTF7)
                                         Case "UTF8"
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.UTF8)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.UTF8)
                                         Case "Unicode"
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.Unicode)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.Unicode)
                                         Case "UTF32"
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.UTF32)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.UTF32)
                                         Case "ASCII"
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.ASCII)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.ASCII)
                                         Case "BIG", "BigEndianUnicode"
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.BigEndianUnicode)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False, System.Text.Encoding.BigEndianUnicode)
                                         Case "ALL"
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".UTF7.txt", ChorroTexto, False, System.Text.Encoding.UTF7)
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".UTF8.txt", ChorroTexto, False, System.Text.Encoding.UTF8)
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".UTF32.txt", ChorroTexto, False, System.Text.Encoding.UTF32)
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".ASCII.txt", ChorroTexto, False, System.Text.Encoding.ASCII)
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".UNICODE.txt", ChorroTexto, False, System.Text.Encoding.Unicode)
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & "BIG.txt", ChorroTexto, False, System.Text.Encoding.BigEndianUnicode)
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".UTF7.txt", ChorroTexto, False, System.Text.Encoding.UTF7)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".UTF8.txt", ChorroTexto, False, System.Text.Encoding.UTF8)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".UTF32.txt", ChorroTexto, False, System.Text.Encoding.UTF32)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".ASCII.txt", ChorroTexto, False, System.Text.Encoding.ASCII)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & ".UNICODE.txt", ChorroTexto, False, System.Text.Encoding.Unicode)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino & "BIG.txt", ChorroTexto, False, System.Text.Encoding.BigEndianUnicode)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False)
                                         Case ""
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False)
                                         Case Else
                                             MsgBox("Codificación incorrecta en ETI_CodificacionG" & vbCrLf & "Codificaciones: UTF7, UTF8, UTF32, Unicode, ASCII, BigEndianUnicode")
-                                            Bien = Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False)
+                                            Bien = SL.Sistema.Archivo.GrabarTexto(oEtiquetadora.ArchivoDestino, ChorroTexto, False)
                                     End Select
                                 End If
 
