@@ -57,6 +57,8 @@ namespace DevExpress.Pdf
         internal PdfPage(PdfRectangle media, PdfRectangle crop) { MediaBox = media; CropBox = crop; }
         public PdfRectangle MediaBox { get; }
         public PdfRectangle CropBox { get; }
+        /// <summary>Page rotation in degrees (kept with the page object; not written to the file).</summary>
+        public int Rotate { get; set; }
     }
 
     public partial class PdfDocument

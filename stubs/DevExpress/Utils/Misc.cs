@@ -18,9 +18,16 @@ namespace DevExpress.Utils
     public partial class ToolTipTitleItem : ToolTipItem { }
     public partial class ToolTipSeparatorItem : ToolTipItem { }
 
+    public partial class ToolTipItemCollection : List<ToolTipItem>
+    {
+        public ToolTipItem Add(string text) { var i = new ToolTipItem { Text = text }; Add(i); return i; }
+        public ToolTipTitleItem AddTitle(string text) { var i = new ToolTipTitleItem { Text = text }; Add(i); return i; }
+        public void AddSeparator() => Add(new ToolTipSeparatorItem());
+    }
+
     public partial class SuperToolTip
     {
-        public List<ToolTipItem> Items { get; } = new List<ToolTipItem>();
+        public ToolTipItemCollection Items { get; } = new ToolTipItemCollection();
         public int MaxWidth { get; set; }
         public bool AllowHtmlText { get; set; }
         public override string ToString() { var l = new List<string>(); foreach (var i in Items) if (!string.IsNullOrEmpty(i.Text)) l.Add(i.Text); return string.Join(Environment.NewLine, l); }
@@ -125,15 +132,13 @@ namespace DevExpress.Utils
 
     public partial class FlyoutPanelOptions
     {
-        public PopupToolWindowAnchor AnchorType { get; set; }
-        public PopupToolWindowAnimation AnimationType { get; set; }
+        public Win.PopupToolWindowAnchor AnchorType { get; set; }
+        public Win.PopupToolWindowAnimation AnimationType { get; set; }
         public bool CloseOnOuterClick { get; set; }
         public int HorzIndent { get; set; }
         public int VertIndent { get; set; }
         public Point Location { get; set; }
     }
-    public enum PopupToolWindowAnchor { Manual, TopLeft, TopRight, Top, Bottom, Left, Right, Center }
-    public enum PopupToolWindowAnimation { Fade, Slide }
 
     /// <summary>A panel shown over its OwnerControl on ShowPopup/ShowBeakForm and hidden again on HidePopup.</summary>
     public partial class FlyoutPanel : Panel, ISupportInitialize
@@ -163,9 +168,9 @@ namespace DevExpress.Utils
                     var p = parent.PointToClient(owner.PointToScreen(Point.Empty));
                     switch (Options.AnchorType)
                     {
-                        case PopupToolWindowAnchor.TopRight: case PopupToolWindowAnchor.Right: p.X += owner.Width - Width; break;
-                        case PopupToolWindowAnchor.Center: p.X += (owner.Width - Width) / 2; p.Y += (owner.Height - Height) / 2; break;
-                        case PopupToolWindowAnchor.Bottom: p.Y += owner.Height - Height; break;
+                        case Win.PopupToolWindowAnchor.TopRight: case Win.PopupToolWindowAnchor.Right: p.X += owner.Width - Width; break;
+                        case Win.PopupToolWindowAnchor.Center: p.X += (owner.Width - Width) / 2; p.Y += (owner.Height - Height) / 2; break;
+                        case Win.PopupToolWindowAnchor.Bottom: p.Y += owner.Height - Height; break;
                     }
                     Location = p;
                 }
@@ -196,6 +201,12 @@ namespace DevExpress.Utils
         public void CaptureWorkspace(string name) { }
         public void ApplyWorkspace(string name) { }
     }
+}
+
+namespace DevExpress.Utils.Win
+{
+    public enum PopupToolWindowAnchor { Manual, TopLeft, TopRight, Top, Bottom, Left, Right, Center }
+    public enum PopupToolWindowAnimation { None, Fade, Slide }
 }
 
 namespace DevExpress.Utils.Svg

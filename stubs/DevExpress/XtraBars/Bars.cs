@@ -16,7 +16,8 @@ namespace DevExpress.XtraBars
 {
     public enum BarDockStyle { None, Left, Top, Right, Bottom, Standalone }
     [Flags] public enum BarCanDockStyle { None = 0, Floating = 1, Left = 2, Top = 4, Right = 8, Bottom = 16, Standalone = 32, All = 63 }
-    public enum BarItemVisibility { Always, Never, OnlyInCustomizing, OnlyInRuntime }
+    public enum BarItemVisibility { Always, Never, OnlyInCustomizing, OnlyInRuntime, OnlyInMenus }
+    public enum CloseSubMenuOnClickMode { Default, True, False }
     public enum BarItemPaintStyle { Standard, Caption, CaptionInMenu, CaptionGlyph }
     public enum BarItemLinkAlignment { Default, Left, Right }
     public enum BarButtonStyle { Default, Check, DropDown, CheckDropDown }
@@ -102,7 +103,7 @@ namespace DevExpress.XtraBars
         public event ItemClickEventHandler ItemClick;
         public event ItemClickEventHandler ItemPress;
         public event ItemClickEventHandler ItemDoubleClick;
-        public bool IsVisible => visibility == BarItemVisibility.Always || visibility == BarItemVisibility.OnlyInRuntime;
+        public bool IsVisible => visibility == BarItemVisibility.Always || visibility == BarItemVisibility.OnlyInRuntime || visibility == BarItemVisibility.OnlyInMenus;
 
         /// <summary>Raises ItemClick of the item and of its manager.</summary>
         public virtual void PerformClick() => OnClick(Links.Count > 0 ? Links[0] : null);
@@ -138,7 +139,7 @@ namespace DevExpress.XtraBars
             var link = t.Tag as BarItemLink;
             t.Text = link?.UserCaption ?? caption;
             t.Enabled = enabled;
-            t.Visible = IsVisible && (link == null || link.Visible);
+            t.Visible = IsVisible && (link == null || link.Visible) && (visibility != BarItemVisibility.OnlyInMenus || t is ToolStripMenuItem);
             t.ToolTipText = hint ?? (SuperTip?.ToString());
             var img = ImageOptions.Image ?? ImageOptions.LargeImage ?? ImageOptions.SvgImage?.Render(ImageOptions.SvgImageSize.IsEmpty ? new Size(16, 16) : ImageOptions.SvgImageSize);
             t.Image = img;
@@ -196,6 +197,7 @@ namespace DevExpress.XtraBars
         public bool BindableChecked { get => Checked; set => Checked = value; }
         public BarCheckStyles CheckStyle { get; set; }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
+        public CloseSubMenuOnClickMode CloseSubMenuOnClickMode { get; set; }
         public event ItemClickEventHandler CheckedChanged;
         internal override void OnClick(BarItemLink link)
         {
@@ -480,7 +482,8 @@ namespace DevExpress.XtraBars
         public BarItemLinkCollection ItemLinks { get; }
         public BarAndDockingController Controller { get; set; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public bool Visible { get => visible; set { visible = value; if (Strip != null) Strip.Visible = value; } }
+        public bool Visible { get => visible; set { if (visible == value) return; visible = value; if (Strip != null) Strip.Visible = value; VisibleChanged?.Invoke(this, EventArgs.Empty); } }
+        public event EventHandler VisibleChanged;
         public bool IsMainMenu => Manager != null && Manager.MainMenu == this;
         public bool IsStatusBar => Manager != null && Manager.StatusBar == this;
         internal bool IsMenu => IsMainMenu;
@@ -686,6 +689,7 @@ namespace DevExpress.XtraBars
         public Ribbon.RibbonControl Ribbon { get; set; }
         public BarItemLinkCollection ItemLinks { get; }
         public LinksInfo LinksPersistInfo { get; } = new LinksInfo();
+        public string Name { get; set; }
         public string MenuCaption { get; set; }
         public bool ShowCaption { get; set; }
         public MenuDrawMode MenuDrawMode { get; set; }

@@ -91,6 +91,8 @@ namespace DevExpress.XtraBars.Ribbon
     {
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection(null);
         public bool ShowCustomizeItem { get; set; } = true;
+        public void SaveLayoutToXml(string path) => System.IO.File.WriteAllText(path, "<Toolbar/>");
+        public void RestoreLayoutFromXml(string path) { }
     }
 
     /// <summary>The ribbon: a tab control of pages above the form's client area.</summary>
@@ -154,6 +156,13 @@ namespace DevExpress.XtraBars.Ribbon
         public void BeginInit() => init++;
         public void EndInit() { if (init > 0) init--; RebuildTabs(); }
         public void ForceInitialize() => RebuildTabs();
+        /// <summary>Saves which page is selected; the page list itself comes from the code.</summary>
+        public void SaveLayoutToXml(string path) => new System.Xml.Linq.XElement("Ribbon", new System.Xml.Linq.XAttribute("SelectedPage", SelectedPage?.Name ?? "")).Save(path);
+        public void RestoreLayoutFromXml(string path)
+        {
+            var n = (string)System.Xml.Linq.XElement.Load(path).Attribute("SelectedPage");
+            var p = Pages.Cast<RibbonPage>().FirstOrDefault(x => x.Name == n); if (p != null) SelectedPage = p;
+        }
 
         internal void RebuildTabs()
         {

@@ -125,7 +125,14 @@ namespace DevExpress.XtraEditors
         protected override void OnGotFocus(EventArgs e) { base.OnGotFocus(e); if (Inner != null && Inner.CanFocus) Inner.Focus(); }
         protected override void OnEnter(EventArgs e) { base.OnEnter(e); Properties.RaiseEnter(this, e); }
         protected override void OnLeave(EventArgs e) { base.OnLeave(e); Properties.RaiseLeave(this, e); }
-        protected override void OnKeyDown(KeyEventArgs e) { base.OnKeyDown(e); Properties.RaiseKeyDown(this, e); }
+        public bool EnterMoveNextControl { get; set; }
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            base.OnKeyDown(e); Properties.RaiseKeyDown(this, e);
+            if (!e.Handled && EnterMoveNextControl && e.KeyCode == Keys.Enter && e.Modifiers == Keys.None) { e.Handled = true; e.SuppressKeyPress = true; Parent?.SelectNextControl(this, true, true, true, true); }
+            foreach (EditorButton b in (Properties as RepositoryItemButtonEdit)?.Buttons ?? new EditorButtonCollection())
+                if (!e.Handled && b.Shortcut.IsExist && b.Shortcut.Key == e.KeyData && this is ButtonEdit be) { e.Handled = true; be.PerformClick(b); }
+        }
         protected override void OnKeyUp(KeyEventArgs e) { base.OnKeyUp(e); Properties.RaiseKeyUp(this, e); }
         protected override void OnKeyPress(KeyPressEventArgs e) { base.OnKeyPress(e); Properties.RaiseKeyPress(this, e); }
         protected override void OnClick(EventArgs e) { base.OnClick(e); Properties.RaiseClick(this, e); }
@@ -648,7 +655,7 @@ namespace DevExpress.XtraEditors
     }
 
     public enum RadioGroupItemsLayout { Default, Column, Flow }
-    public enum RadioItemHorzAlignment { Near, Center, Far }
+    public enum RadioItemHorzAlignment { Auto, Near, Center, Far }
 
     /// <summary>Picture editor: EditValue is an Image or its bytes.</summary>
     public partial class PictureEdit : BaseEdit

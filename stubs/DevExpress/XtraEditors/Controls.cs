@@ -46,6 +46,7 @@ namespace DevExpress.XtraEditors.Controls
         public bool IsLeft { get; set; }
         public object Tag { get; set; }
         public string ToolTip { get; set; }
+        public Utils.KeyShortcut Shortcut { get; set; } = new Utils.KeyShortcut();
         public int Index => Owner == null ? -1 : Owner.IndexOf(this);
         public EditorButtonImageOptions ImageOptions { get; set; } = new EditorButtonImageOptions();
         public Image Image { get => ImageOptions.Image; set => ImageOptions.Image = value; }

@@ -202,6 +202,8 @@ namespace DevExpress.XtraGrid.Columns
         public GridColumnSummaryItem SummaryItem => Summary.Count > 0 ? Summary[0] : Summary.Add(SummaryItemType.None);
         public ColumnView View2 => View;
         public Views.Grid.GridView GridView => View as Views.Grid.GridView;
+        public bool ReadOnly => OptionsColumn.ReadOnly || (columnEdit?.ReadOnly ?? false);
+        public bool ShowUnboundExpressionMenu { get; set; }
         public bool IsFiltered => !string.IsNullOrEmpty(filterInfo.FilterString);
         public void BestFit() { var g = View?.GridControl?.Grid; if (g == null) return; foreach (DataGridViewColumn dc in g.Columns) if (dc.Tag == this) { dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells; width = dc.Width; dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet; } }
         public void ClearFilter() => FilterInfo = new ColumnFilterInfo();

@@ -59,6 +59,8 @@ namespace DevExpress.XtraGrid
         public bool UseDisabledStatePainter { get; set; } = true;
         public ControlNavigator EmbeddedNavigator { get; } = new ControlNavigator();
         public bool IsLoading => init > 0;
+        public bool IsPrintingAvailable => true;
+        public bool IsFocused => ContainsFocus;
 
         /// <summary>Binds the main view to the data source again.</summary>
         internal void Rebind() { if (init == 0 && mainView != null) mainView.Bind(); }

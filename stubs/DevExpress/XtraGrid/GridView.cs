@@ -202,6 +202,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool Handled { get; set; }
         public IndicatorObjectInfoArgs Info { get; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
+        public IndicatorObjectPainter Painter => new IndicatorObjectPainter(Graphics);
         public Utils.Drawing.GraphicsCache Cache => new Utils.Drawing.GraphicsCache(Graphics);
     }
     public delegate void RowIndicatorCustomDrawEventHandler(object sender, RowIndicatorCustomDrawEventArgs e);
@@ -245,6 +246,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public string SummaryFormat { get; set; }
         public Utils.Menu.DXMenuItem DXMenuItem { get; }
         public Menu.GridStringId MenuItemId { get; internal set; }
+        public GridMenuType MenuType { get; internal set; }
         public bool Handled { get => Cancel; set => Cancel = value; }
     }
     public delegate void GridMenuItemClickEventHandler(object sender, GridMenuItemClickEventArgs e);
@@ -411,6 +413,16 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void MakeRowVisible(int rowHandle, bool invalidate) => MakeRowVisible(rowHandle);
         public void MakeColumnVisible(GridColumn column) { }
         public void ShowFindPanel() { OptionsFind.AlwaysVisible = true; }
+        public bool IsFindPanelVisible => OptionsFind.AlwaysVisible;
+        public void CancelSelection() => ClearSelection();
+        /// <summary>Adds a new unbound column (hidden until the caller shows it).</summary>
+        public GridColumn AddUnboundColumn()
+        {
+            int n = 1; while (Columns.ColumnByFieldName("Columna" + n) != null) n++;
+            var c = new GridColumn { FieldName = "Columna" + n, Caption = "Columna " + n, Name = "colColumna" + n, UnboundType = Data.UnboundColumnType.Object };
+            Columns.Add(c);
+            return c;
+        }
         public void HideFindPanel() { OptionsFind.AlwaysVisible = false; ClearFindFilter(); }
         public void ShowCustomization() { }
         public void HideCustomization() { }
@@ -466,4 +478,16 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
     }
 
     public partial class GridViewInfo { }
+
+    /// <summary>Draws a row indicator cell the plain way: a header-like box with its text.</summary>
+    public partial class IndicatorObjectPainter
+    {
+        readonly Graphics g;
+        internal IndicatorObjectPainter(Graphics g) { this.g = g; }
+        public void DrawObject(IndicatorObjectInfoArgs info)
+        {
+            ControlPaint.DrawButton(g, info.Bounds, ButtonState.Normal);
+            if (!string.IsNullOrEmpty(info.DisplayText)) TextRenderer.DrawText(g, info.DisplayText, SystemFonts.DefaultFont, info.Bounds, SystemColors.ControlText, TextFormatFlags.VerticalCenter | TextFormatFlags.Right);
+        }
+    }
 }

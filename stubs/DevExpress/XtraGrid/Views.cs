@@ -73,6 +73,9 @@ namespace DevExpress.XtraGrid.Views.Base
         public void Invalidate() => GridControl?.Grid.Invalidate();
         public bool IsFocusedView => GridControl != null && GridControl.ContainsFocus;
         public void Focus() => GridControl?.Grid.Focus();
+        public virtual bool IsEditing => false;
+        public virtual void CloseEditor() { }
+        public virtual bool UpdateCurrentRow() => true;
         public virtual void ShowPrintPreview() { }
         public virtual void Print() { }
         public virtual void ExportToXls(string path) { }
@@ -540,12 +543,12 @@ namespace DevExpress.XtraGrid.Views.Base
 
         // ---- editing ----
         public BaseViewEditor ActiveEditor => Grid?.EditingControl == null ? null : new BaseViewEditor(Grid.EditingControl);
-        public bool IsEditing => Grid?.IsCurrentCellInEditMode == true;
+        public override bool IsEditing => Grid?.IsCurrentCellInEditMode == true;
         public void ShowEditor() => Grid?.BeginEdit(true);
         public void HideEditor() => Grid?.CancelEdit();
         public bool PostEditor() { var g = Grid; if (g == null || !g.IsCurrentCellInEditMode) return true; return g.CommitEdit(DataGridViewDataErrorContexts.Commit); }
-        public void CloseEditor() { var g = Grid; if (g != null && g.IsCurrentCellInEditMode) g.EndEdit(); }
-        public bool UpdateCurrentRow() { CloseEditor(); var g = Grid; if (g != null && g.IsCurrentRowDirty) g.EndEdit(); Source?.EndEdit(); return true; }
+        public override void CloseEditor() { var g = Grid; if (g != null && g.IsCurrentCellInEditMode) g.EndEdit(); }
+        public override bool UpdateCurrentRow() { CloseEditor(); var g = Grid; if (g != null && g.IsCurrentRowDirty) g.EndEdit(); Source?.EndEdit(); return true; }
         public void CancelUpdateCurrentRow() { Grid?.CancelEdit(); Source?.CancelEdit(); }
         public void AddNewRow()
         {
@@ -733,6 +736,16 @@ namespace DevExpress.XtraGrid.Views.Base
 
         // ---- output ----
         public override void ExportToCsv(string path) => GridControlExport.Write(this, path, ";", false);
+        public void ExportToText(string path) => GridControlExport.Write(this, path, "\t", false);
+        /// <summary>Writes the rows as an RTF document, one tab-separated line per row.</summary>
+        public void ExportToRtf(string path)
+        {
+            var sb = new System.Text.StringBuilder(@"{\rtf1\ansi\deff0{\fonttbl{\f0 Arial;}}\fs18 ");
+            foreach (var r in XtraPrinting.ExportHelper.Table(this)) sb.Append(string.Join("\\tab ", r.Select(Rtf)) + "\\par\r\n");
+            sb.Append("}");
+            File.WriteAllText(path, sb.ToString(), System.Text.Encoding.GetEncoding(1252));
+        }
+        static string Rtf(string s) { var sb = new System.Text.StringBuilder(); foreach (var ch in s ?? "") sb.Append(ch == '\\' || ch == '{' || ch == '}' ? "\\" + ch : ch > 127 ? "\\u" + (int)ch + "?" : ch.ToString()); return sb.ToString(); }
         public override void ExportToHtml(string path) => GridControlExport.Write(this, path, "", true);
         public override void ExportToXls(string path) => XtraPrinting.ExportHelper.WriteXlsx(this, path);
         public override void ExportToXlsx(string path) => XtraPrinting.ExportHelper.WriteXlsx(this, path);
@@ -830,6 +843,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool AlwaysVisible { get; set; }
         public bool AllowFindPanel { get; set; } = true;
         public bool ShowCloseButton { get; set; } = true;
+        public bool ClearFindOnClose { get; set; }
         public bool ShowFindButton { get; set; } = true;
         public bool ShowClearButton { get; set; } = true;
         public bool HighlightFindResults { get; set; } = true;

@@ -118,5 +118,20 @@ namespace DevExpress.XtraPrinting
             else doc.Print();
         }
         internal static void Print(ColumnView v, bool preview) => Print(Table(v), preview);
+
+        /// <summary>Prints a picture of a control, fitted to the page.</summary>
+        internal static void PrintControl(Control c, bool preview)
+        {
+            var bmp = new Bitmap(Math.Max(1, c.Width), Math.Max(1, c.Height));
+            c.DrawToBitmap(bmp, new Rectangle(Point.Empty, bmp.Size));
+            var doc = new PrintDocument();
+            doc.PrintPage += (s, e) =>
+            {
+                float k = Math.Min(1f, Math.Min(e.MarginBounds.Width / (float)bmp.Width, e.MarginBounds.Height / (float)bmp.Height));
+                e.Graphics.DrawImage(bmp, e.MarginBounds.Left, e.MarginBounds.Top, bmp.Width * k, bmp.Height * k);
+            };
+            if (preview) using (var d = new PrintPreviewDialog { Document = doc }) d.ShowDialog();
+            else doc.Print();
+        }
     }
 }
