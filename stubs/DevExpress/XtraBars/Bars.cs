@@ -141,6 +141,7 @@ namespace DevExpress.XtraBars
             t.Enabled = enabled;
             t.Visible = IsVisible && (link == null || link.Visible) && (visibility != BarItemVisibility.OnlyInMenus || t is ToolStripMenuItem);
             t.ToolTipText = hint ?? (SuperTip?.ToString());
+            t.AutoToolTip = t.ToolTipText != null;
             var img = ImageOptions.Image ?? ImageOptions.LargeImage ?? ImageOptions.SvgImage?.Render(ImageOptions.SvgImageSize.IsEmpty ? new Size(16, 16) : ImageOptions.SvgImageSize);
             t.Image = img;
             if (!(t is ToolStripMenuItem) && !(t is ToolStripControlHost))

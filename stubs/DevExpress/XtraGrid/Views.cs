@@ -307,7 +307,15 @@ namespace DevExpress.XtraGrid.Views.Base
             g.ReadOnly = !IsEditable();
             g.AllowUserToDeleteRows = false;
         }
-        internal void ColumnsChanged() { if (!binding && Grid != null && Grid.DataSource == Source && Source != null) { BuildGridColumns(); ApplyFilterAndSort(); FillUnbound(); } }
+        internal void ColumnsChanged()
+        {
+            if (binding || Grid == null || Grid.DataSource != Source || Source == null) return;
+            int focus = FocusedRowHandle;
+            binding = true;
+            try { BuildGridColumns(); ApplyFilterAndSort(); FillUnbound(); if (focus >= 0) FocusedRowHandle = focus; }
+            finally { binding = false; }
+            CheckFocusChange();
+        }
 
         public override void BeginUpdate() => updating++;
         public override void EndUpdate() { if (updating > 0 && --updating == 0) ColumnsChanged(); }
@@ -475,7 +483,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 int col = g.CurrentCell?.ColumnIndex ?? FirstVisibleColumnIndex(g);
                 if (col < 0) return;
                 try { g.CurrentCell = g.Rows[value].Cells[col]; } catch (InvalidOperationException) { }
-                CheckFocusChange();
+                if (!binding) CheckFocusChange();
             }
         }
         static int FirstVisibleColumnIndex(DataGridView g) { foreach (DataGridViewColumn c in g.Columns) if (c.Visible) return c.Index; return -1; }
@@ -500,6 +508,7 @@ namespace DevExpress.XtraGrid.Views.Base
         internal void CheckFocusChange()
         {
             int now = FocusedRowHandle;
+            if (now == InvalidRowHandle && RowCount > 0 && (Grid == null || !Grid.Visible || !Grid.IsHandleCreated)) return;
             if (now != lastFocused) { int prev = lastFocused; lastFocused = now; FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(prev, now)); }
             var col = FocusedColumn;
             if (col != lastFocusedColumn) { var p = lastFocusedColumn; lastFocusedColumn = col; FocusedColumnChanged?.Invoke(this, new FocusedColumnChangedEventArgs(p, col)); }
@@ -594,11 +603,15 @@ namespace DevExpress.XtraGrid.Views.Base
                 .Concat(Columns.Cast<GridColumn>().Where(c => c.GroupIndex < 0 && c.SortOrder != ColumnSortOrder.None && OwnView.Table.Columns.Contains(c.FieldName ?? "")).OrderBy(c => c.SortIndex < 0 ? int.MaxValue : c.SortIndex))
                 .Select(c => "[" + c.FieldName + "]" + (c.SortOrder == ColumnSortOrder.Descending ? " DESC" : " ASC"));
             string sort = string.Join(", ", sorts);
-            int focus = FocusedRowHandle;
-            if (OwnView.RowFilter != filter) OwnView.RowFilter = filter;
-            if (OwnView.Sort != sort) OwnView.Sort = sort;
+            bool was = binding; binding = true;
+            try
+            {
+                if (OwnView.RowFilter != filter) OwnView.RowFilter = filter;
+                if (OwnView.Sort != sort) OwnView.Sort = sort;
+            }
+            finally { binding = was; }
             FillUnbound();
-            CheckFocusChange();
+            if (!binding) CheckFocusChange();
         }
 
         // ---- grid events ----
@@ -663,7 +676,13 @@ namespace DevExpress.XtraGrid.Views.Base
             g.RowPostPaint -= OnGridRowPostPaint;
             g.CellPainting -= OnGridCellPainting;
         }
-        void OnCurrentCellChanged(object s, EventArgs e) { if (!binding) CheckFocusChange(); }
+        void OnCurrentCellChanged(object s, EventArgs e)
+        {
+            if (binding) return;
+            // The grid passes through "no current cell" while it resets its rows; look again once it has settled.
+            if (Grid.CurrentCell == null && RowCount > 0 && Grid.IsHandleCreated) Grid.BeginInvoke((Action)CheckFocusChange);
+            else CheckFocusChange();
+        }
         void OnGridSelectionChanged(object s, EventArgs e) { if (!binding) RaiseSelectionChanged(); }
         void OnGridCellValueChanged(object s, DataGridViewCellEventArgs e)
         {
@@ -704,7 +723,7 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         void OnGridRowValidated(object s, DataGridViewCellEventArgs e) { if (!binding && e.RowIndex >= 0 && e.RowIndex < Grid.Rows.Count) RowUpdated?.Invoke(this, new RowObjectEventArgs(e.RowIndex, GetRow(e.RowIndex))); }
         void OnGridDataError(object s, DataGridViewDataErrorEventArgs e) { e.ThrowException = false; if (e.RowIndex >= 0) Grid.Rows[e.RowIndex].ErrorText = e.Exception?.Message; }
-        void OnGridBindingComplete(object s, DataGridViewBindingCompleteEventArgs e) { if (!binding) { FillUnbound(); CheckFocusChange(); } }
+        void OnGridBindingComplete(object s, DataGridViewBindingCompleteEventArgs e) { if (!binding) { FillUnbound(); OnCurrentCellChanged(s, e); } }
         void OnGridColumnWidthChanged(object s, DataGridViewColumnEventArgs e) { if (e.Column.Tag is GridColumn c) c.WidthSilent = e.Column.Width; }
         void OnGridGotFocus(object s, EventArgs e) => RaiseGotFocus();
         void OnGridLostFocus(object s, EventArgs e) => RaiseLostFocus();
