@@ -198,6 +198,7 @@ namespace DevExpress.Utils
         public WorkspaceManager(IContainer container) { container?.Add(this); }
         public Control TargetControl { get; set; }
         public bool SaveTargetControlSettings { get; set; }
+        public Animation.Transition TransitionType { get; set; }
         public void CaptureWorkspace(string name) { }
         public void ApplyWorkspace(string name) { }
     }

@@ -19,7 +19,7 @@ namespace DevExpress.XtraBars
     public enum BarItemVisibility { Always, Never, OnlyInCustomizing, OnlyInRuntime, OnlyInMenus }
     public enum CloseSubMenuOnClickMode { Default, True, False }
     public enum BarItemPaintStyle { Standard, Caption, CaptionInMenu, CaptionGlyph }
-    public enum BarItemLinkAlignment { Default, Left, Right }
+    public enum BarItemLinkAlignment { Default, Left, Right, Near = Left, Far = Right }
     public enum BarButtonStyle { Default, Check, DropDown, CheckDropDown }
     [Flags] public enum BarLinkUserDefines { None = 0, Caption = 1, Glyph = 2, PaintStyle = 4, Width = 8, KeyTip = 16, DropDownKeyTip = 32, RibbonStyle = 64 }
     public enum BarItemBorderStyle { None, Single, Lowered, Raised }
@@ -45,7 +45,9 @@ namespace DevExpress.XtraBars
         public int LargeImageIndex { get; set; } = -1;
         public bool AllowGlyphSkinning { get; set; }
         public object Images { get; set; }
+        public ImageUri ImageUri { get; } = new ImageUri();
     }
+    public partial class ImageUri { public string Uri { get; set; } }
 
     public partial class BarShortcut
     {

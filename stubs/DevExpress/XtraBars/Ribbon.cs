@@ -11,7 +11,7 @@ using DevExpress.XtraEditors.Repository;
 namespace DevExpress.XtraBars.Ribbon
 {
     [Flags] public enum RibbonItemStyles { Default = 0, Large = 1, SmallWithText = 2, SmallWithoutText = 4, All = 7 }
-    public enum RibbonControlStyle { Default, Office2007, Office2010, Office2013, MacOffice, TabletOffice, OfficeUniversal, Office2019 }
+    public enum RibbonControlStyle { Default, Office2007, Office2010, Office2013, Office2016, MacOffice, TabletOffice, OfficeUniversal, Office2019 }
     public enum RibbonQuickAccessToolbarLocation { Default, Above, Below, Hidden }
     public enum RibbonMdiMergeStyle { Default, Always, OnlyWhenMaximized, Never }
     public enum ShowPageHeadersMode { Default, Show, ShowOnMultiplePages, Hide }
@@ -26,6 +26,7 @@ namespace DevExpress.XtraBars.Ribbon
         public bool Visible { get; set; } = true;
         public bool Enabled { get; set; } = true;
         public bool ShowCaptionButton { get; set; }
+        public Utils.DefaultBoolean CaptionButtonVisible { get; set; }
         public bool AllowTextClipping { get; set; } = true;
         public object Tag { get; set; }
         public BarItemImageOptions ImageOptions { get; } = new BarItemImageOptions();
@@ -136,6 +137,9 @@ namespace DevExpress.XtraBars.Ribbon
         public Utils.DefaultBoolean ShowMoreCommandsButton { get; set; }
         public bool Minimized { get => tabs.Height < 40; set { } }
         public bool AutoSizeItems { get; set; }
+        public Utils.DefaultBoolean TransparentEditorsMode { get; set; }
+        public Utils.DefaultBoolean ShowItemCaptionsInPageHeader { get; set; }
+        public bool AutoHideEmptyItems { get; set; }
         public object Images { get; set; }
         public object LargeImages { get; set; }
         public Control ApplicationButtonDropDownControl { get; set; }
@@ -203,13 +207,17 @@ namespace DevExpress.XtraBars.Ribbon
 
     public partial class RibbonBarItems : BarManagerItemsCollection
     {
-        internal RibbonBarItems(RibbonControl r) { }
+        readonly RibbonControl ribbon;
+        internal RibbonBarItems(RibbonControl r) { ribbon = r; }
+        public BarButtonItem CreateButton(string caption) { var b = new BarButtonItem { Caption = caption, Id = ribbon.Manager.GetNewItemId() }; Add(b); return b; }
     }
 
     public partial class RibbonBarManager : BarManager
     {
         internal RibbonBarManager(RibbonControl ribbon) { Ribbon = ribbon; }
         public RibbonControl Ribbon { get; }
+        /// <summary>One more than the highest Id given so far.</summary>
+        public int GetNewItemId() { Ribbon.MaxItemId = Math.Max(Ribbon.MaxItemId, Ribbon.Items.Cast<BarItem>().Select(i => i.Id + 1).DefaultIfEmpty(0).Max()) + 1; return Ribbon.MaxItemId - 1; }
     }
 
     /// <summary>The ribbon's status bar: a StatusStrip with the linked items.</summary>

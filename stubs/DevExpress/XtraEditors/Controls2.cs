@@ -13,6 +13,7 @@ namespace DevExpress.XtraEditors
     {
         public Icon Icon { get; set; }
         public Image Image { get; set; }
+        public Image LargeImage { get; set; }
         public Utils.Svg.SvgImage SvgImage { get; set; }
         public bool ShowIcon { get; set; } = true;
     }
@@ -348,6 +349,7 @@ namespace DevExpress.XtraEditors
         public bool HotTrackItems { get; set; }
         public string ItemCount => Items.Count.ToString();
         public object GetItem(int index) => Items[index];
+        public void MakeItemVisible(int index) { if (index >= 0 && index < Items.Count) TopIndex = Math.Max(0, index - Math.Max(1, ClientSize.Height / Math.Max(1, ItemHeight)) + 1); }
         public string GetItemText(int index) => GetItemText(Items[index]);
         public object GetItemValue(int index)
         {

@@ -90,6 +90,42 @@ namespace DevExpress.XtraPrinting
                 File.WriteAllBytes(path, ms.ToArray());
             }
         }
+        /// <summary>Writes one JPEG picture per page (page size in points) as a PDF.</summary>
+        internal static void WritePdfImages(IList<Bitmap> pages, float widthPt, float heightPt, string path)
+        {
+            var enc = Encoding.GetEncoding(1252);
+            using (var ms = new MemoryStream())
+            {
+                var offs = new List<long>();
+                void W(string s) { var b = enc.GetBytes(s); ms.Write(b, 0, b.Length); }
+                void Obj(string body, byte[] stream = null)
+                {
+                    offs.Add(ms.Position); W(offs.Count + " 0 obj\n" + body);
+                    if (stream != null) { W("\nstream\n"); ms.Write(stream, 0, stream.Length); W("\nendstream"); }
+                    W("\nendobj\n");
+                }
+                W("%PDF-1.4\n");
+                int n = pages.Count;
+                Obj("<< /Type /Catalog /Pages 2 0 R >>");
+                var kids = string.Join(" ", Enumerable.Range(0, n).Select(i => (3 + i * 3) + " 0 R"));
+                Obj("<< /Type /Pages /Kids [" + kids + "] /Count " + n + " >>");
+                string fw = widthPt.ToString("0.##", System.Globalization.CultureInfo.InvariantCulture), fh = heightPt.ToString("0.##", System.Globalization.CultureInfo.InvariantCulture);
+                for (int i = 0; i < n; i++)
+                {
+                    byte[] jpg; using (var j = new MemoryStream()) { pages[i].Save(j, System.Drawing.Imaging.ImageFormat.Jpeg); jpg = j.ToArray(); }
+                    int pageObj = 3 + i * 3;
+                    Obj("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 " + fw + " " + fh + "] /Resources << /XObject << /Im0 " + (pageObj + 2) + " 0 R >> >> /Contents " + (pageObj + 1) + " 0 R >>");
+                    var content = enc.GetBytes("q " + fw + " 0 0 " + fh + " 0 0 cm /Im0 Do Q");
+                    Obj("<< /Length " + content.Length + " >>", content);
+                    Obj("<< /Type /XObject /Subtype /Image /Width " + pages[i].Width + " /Height " + pages[i].Height + " /ColorSpace /DeviceRGB /BitsPerComponent 8 /Filter /DCTDecode /Length " + jpg.Length + " >>", jpg);
+                }
+                long xref = ms.Position;
+                W("xref\n0 " + (offs.Count + 1) + "\n0000000000 65535 f \n");
+                foreach (var o in offs) W(o.ToString("D10") + " 00000 n \n");
+                W("trailer\n<< /Size " + (offs.Count + 1) + " /Root 1 0 R >>\nstartxref\n" + xref + "\n%%EOF\n");
+                File.WriteAllBytes(path, ms.ToArray());
+            }
+        }
         static string PdfText(string s) => (s ?? "").Replace("\\", "\\\\").Replace("(", "\\(").Replace(")", "\\)");
         internal static void WritePdf(ColumnView v, string path) => WritePdfLines(Table(v).Select(r => string.Join("  |  ", r)).ToList(), path);
 
