@@ -73,6 +73,9 @@ namespace DevExpress.XtraGrid.Views.Base
         public void Invalidate() => GridControl?.Grid.Invalidate();
         public bool IsFocusedView => GridControl != null && GridControl.ContainsFocus;
         public void Focus() => GridControl?.Grid.Focus();
+        public virtual bool IsEditing => false;
+        public virtual void CloseEditor() { }
+        public virtual bool UpdateCurrentRow() => true;
         public virtual void ShowPrintPreview() { }
         public virtual void Print() { }
         public virtual void ExportToXls(string path) { }
@@ -304,7 +307,15 @@ namespace DevExpress.XtraGrid.Views.Base
             g.ReadOnly = !IsEditable();
             g.AllowUserToDeleteRows = false;
         }
-        internal void ColumnsChanged() { if (!binding && Grid != null && Grid.DataSource == Source && Source != null) { BuildGridColumns(); ApplyFilterAndSort(); FillUnbound(); } }
+        internal void ColumnsChanged()
+        {
+            if (binding || Grid == null || Grid.DataSource != Source || Source == null) return;
+            int focus = FocusedRowHandle;
+            binding = true;
+            try { BuildGridColumns(); ApplyFilterAndSort(); FillUnbound(); if (focus >= 0) FocusedRowHandle = focus; }
+            finally { binding = false; }
+            CheckFocusChange();
+        }
 
         public override void BeginUpdate() => updating++;
         public override void EndUpdate() { if (updating > 0 && --updating == 0) ColumnsChanged(); }
@@ -472,7 +483,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 int col = g.CurrentCell?.ColumnIndex ?? FirstVisibleColumnIndex(g);
                 if (col < 0) return;
                 try { g.CurrentCell = g.Rows[value].Cells[col]; } catch (InvalidOperationException) { }
-                CheckFocusChange();
+                if (!binding) CheckFocusChange();
             }
         }
         static int FirstVisibleColumnIndex(DataGridView g) { foreach (DataGridViewColumn c in g.Columns) if (c.Visible) return c.Index; return -1; }
@@ -497,6 +508,7 @@ namespace DevExpress.XtraGrid.Views.Base
         internal void CheckFocusChange()
         {
             int now = FocusedRowHandle;
+            if (now == InvalidRowHandle && RowCount > 0 && (Grid == null || !Grid.Visible || !Grid.IsHandleCreated)) return;
             if (now != lastFocused) { int prev = lastFocused; lastFocused = now; FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(prev, now)); }
             var col = FocusedColumn;
             if (col != lastFocusedColumn) { var p = lastFocusedColumn; lastFocusedColumn = col; FocusedColumnChanged?.Invoke(this, new FocusedColumnChangedEventArgs(p, col)); }
@@ -540,12 +552,12 @@ namespace DevExpress.XtraGrid.Views.Base
 
         // ---- editing ----
         public BaseViewEditor ActiveEditor => Grid?.EditingControl == null ? null : new BaseViewEditor(Grid.EditingControl);
-        public bool IsEditing => Grid?.IsCurrentCellInEditMode == true;
+        public override bool IsEditing => Grid?.IsCurrentCellInEditMode == true;
         public void ShowEditor() => Grid?.BeginEdit(true);
         public void HideEditor() => Grid?.CancelEdit();
         public bool PostEditor() { var g = Grid; if (g == null || !g.IsCurrentCellInEditMode) return true; return g.CommitEdit(DataGridViewDataErrorContexts.Commit); }
-        public void CloseEditor() { var g = Grid; if (g != null && g.IsCurrentCellInEditMode) g.EndEdit(); }
-        public bool UpdateCurrentRow() { CloseEditor(); var g = Grid; if (g != null && g.IsCurrentRowDirty) g.EndEdit(); Source?.EndEdit(); return true; }
+        public override void CloseEditor() { var g = Grid; if (g != null && g.IsCurrentCellInEditMode) g.EndEdit(); }
+        public override bool UpdateCurrentRow() { CloseEditor(); var g = Grid; if (g != null && g.IsCurrentRowDirty) g.EndEdit(); Source?.EndEdit(); return true; }
         public void CancelUpdateCurrentRow() { Grid?.CancelEdit(); Source?.CancelEdit(); }
         public void AddNewRow()
         {
@@ -591,11 +603,15 @@ namespace DevExpress.XtraGrid.Views.Base
                 .Concat(Columns.Cast<GridColumn>().Where(c => c.GroupIndex < 0 && c.SortOrder != ColumnSortOrder.None && OwnView.Table.Columns.Contains(c.FieldName ?? "")).OrderBy(c => c.SortIndex < 0 ? int.MaxValue : c.SortIndex))
                 .Select(c => "[" + c.FieldName + "]" + (c.SortOrder == ColumnSortOrder.Descending ? " DESC" : " ASC"));
             string sort = string.Join(", ", sorts);
-            int focus = FocusedRowHandle;
-            if (OwnView.RowFilter != filter) OwnView.RowFilter = filter;
-            if (OwnView.Sort != sort) OwnView.Sort = sort;
+            bool was = binding; binding = true;
+            try
+            {
+                if (OwnView.RowFilter != filter) OwnView.RowFilter = filter;
+                if (OwnView.Sort != sort) OwnView.Sort = sort;
+            }
+            finally { binding = was; }
             FillUnbound();
-            CheckFocusChange();
+            if (!binding) CheckFocusChange();
         }
 
         // ---- grid events ----
@@ -660,7 +676,13 @@ namespace DevExpress.XtraGrid.Views.Base
             g.RowPostPaint -= OnGridRowPostPaint;
             g.CellPainting -= OnGridCellPainting;
         }
-        void OnCurrentCellChanged(object s, EventArgs e) { if (!binding) CheckFocusChange(); }
+        void OnCurrentCellChanged(object s, EventArgs e)
+        {
+            if (binding) return;
+            // The grid passes through "no current cell" while it resets its rows; look again once it has settled.
+            if (Grid.CurrentCell == null && RowCount > 0 && Grid.IsHandleCreated) Grid.BeginInvoke((Action)CheckFocusChange);
+            else CheckFocusChange();
+        }
         void OnGridSelectionChanged(object s, EventArgs e) { if (!binding) RaiseSelectionChanged(); }
         void OnGridCellValueChanged(object s, DataGridViewCellEventArgs e)
         {
@@ -701,7 +723,7 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         void OnGridRowValidated(object s, DataGridViewCellEventArgs e) { if (!binding && e.RowIndex >= 0 && e.RowIndex < Grid.Rows.Count) RowUpdated?.Invoke(this, new RowObjectEventArgs(e.RowIndex, GetRow(e.RowIndex))); }
         void OnGridDataError(object s, DataGridViewDataErrorEventArgs e) { e.ThrowException = false; if (e.RowIndex >= 0) Grid.Rows[e.RowIndex].ErrorText = e.Exception?.Message; }
-        void OnGridBindingComplete(object s, DataGridViewBindingCompleteEventArgs e) { if (!binding) { FillUnbound(); CheckFocusChange(); } }
+        void OnGridBindingComplete(object s, DataGridViewBindingCompleteEventArgs e) { if (!binding) { FillUnbound(); OnCurrentCellChanged(s, e); } }
         void OnGridColumnWidthChanged(object s, DataGridViewColumnEventArgs e) { if (e.Column.Tag is GridColumn c) c.WidthSilent = e.Column.Width; }
         void OnGridGotFocus(object s, EventArgs e) => RaiseGotFocus();
         void OnGridLostFocus(object s, EventArgs e) => RaiseLostFocus();
@@ -733,6 +755,16 @@ namespace DevExpress.XtraGrid.Views.Base
 
         // ---- output ----
         public override void ExportToCsv(string path) => GridControlExport.Write(this, path, ";", false);
+        public void ExportToText(string path) => GridControlExport.Write(this, path, "\t", false);
+        /// <summary>Writes the rows as an RTF document, one tab-separated line per row.</summary>
+        public void ExportToRtf(string path)
+        {
+            var sb = new System.Text.StringBuilder(@"{\rtf1\ansi\deff0{\fonttbl{\f0 Arial;}}\fs18 ");
+            foreach (var r in XtraPrinting.ExportHelper.Table(this)) sb.Append(string.Join("\\tab ", r.Select(Rtf)) + "\\par\r\n");
+            sb.Append("}");
+            File.WriteAllText(path, sb.ToString(), System.Text.Encoding.GetEncoding(1252));
+        }
+        static string Rtf(string s) { var sb = new System.Text.StringBuilder(); foreach (var ch in s ?? "") sb.Append(ch == '\\' || ch == '{' || ch == '}' ? "\\" + ch : ch > 127 ? "\\u" + (int)ch + "?" : ch.ToString()); return sb.ToString(); }
         public override void ExportToHtml(string path) => GridControlExport.Write(this, path, "", true);
         public override void ExportToXls(string path) => XtraPrinting.ExportHelper.WriteXlsx(this, path);
         public override void ExportToXlsx(string path) => XtraPrinting.ExportHelper.WriteXlsx(this, path);
@@ -830,6 +862,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool AlwaysVisible { get; set; }
         public bool AllowFindPanel { get; set; } = true;
         public bool ShowCloseButton { get; set; } = true;
+        public bool ClearFindOnClose { get; set; }
         public bool ShowFindButton { get; set; } = true;
         public bool ShowClearButton { get; set; } = true;
         public bool HighlightFindResults { get; set; } = true;
