@@ -273,8 +273,8 @@ Partial Public Class Datos
                 desde = q + fin.Length
             Else
                 Dim s As String
-                If decimales > 0 AndAlso IsNumeric(v) Then
-                    s = Math.Round(CDbl(v), decimales).ToString
+                If IsNumeric(v) AndAlso Not TypeOf v Is Boolean Then
+                    s = If(decimales > 0, Math.Round(CDbl(v), decimales), CDbl(v)).ToString
                 Else
                     s = Convert.ToString(v)
                 End If

@@ -7,7 +7,7 @@ Namespace StrExtensiones
 ''' <summary>
 ''' Extension methods the parts call on text, values, tables, arrays and controls. Conversions
 ''' never throw: Nothing, DBNull and text that is not a number give 0 / False / "". The "_O"
-''' forms take any value (a table cell); the plain forms take text.
+''' forms (and the Object overloads) take any value, such as a table cell, as functions.
 ''' </summary>
 Public Module Extensiones
 
@@ -102,63 +102,56 @@ Public Module Extensiones
         Return False
     End Function
 
-    <Extension()>
     Public Function A_Integer_O(valor As Object) As Integer
         If TypeOf valor Is Integer Then Return CInt(valor)
         Return A_Integer(ATextoSeguro(valor))
     End Function
 
-    <Extension()>
     Public Function A_Long_O(valor As Object) As Long
         Return A_Long(ATextoSeguro(valor))
     End Function
 
-    <Extension()>
     Public Function A_Double_O(valor As Object) As Double
         If TypeOf valor Is Double Then Return CDbl(valor)
         Return A_Double(ATextoSeguro(valor))
     End Function
 
-    <Extension()>
     Public Function A_Decimal_O(valor As Object) As Decimal
         If TypeOf valor Is Decimal Then Return CDec(valor)
         Return A_Decimal(ATextoSeguro(valor))
     End Function
 
-    <Extension()>
     Public Function A_Boolean_O(valor As Object) As Boolean
         If TypeOf valor Is Boolean Then Return CBool(valor)
         Return A_Boolean(ATextoSeguro(valor))
     End Function
 
-    ''' <summary>The same conversions for any value (a table cell, an Object variable).</summary>
-    <Extension()>
+    ''' <summary>
+    ''' The same conversions for any value (a table cell, an Object variable). These and the "_O"
+    ''' forms are plain functions, not extensions: an extension on Object would also apply to Me,
+    ''' and a call such as A_Integer_O(fila(0)) inside a class would then bind to Me.A_Integer_O.
+    ''' </summary>
     Public Function A_Integer(valor As Object) As Integer
         Return A_Integer_O(valor)
     End Function
 
-    <Extension()>
     Public Function A_Long(valor As Object) As Long
         Return A_Long_O(valor)
     End Function
 
-    <Extension()>
     Public Function A_Double(valor As Object) As Double
         Return A_Double_O(valor)
     End Function
 
-    <Extension()>
     Public Function A_Decimal(valor As Object) As Decimal
         Return A_Decimal_O(valor)
     End Function
 
-    <Extension()>
     Public Function A_Boolean(valor As Object) As Boolean
         Return A_Boolean_O(valor)
     End Function
 
     ''' <summary>Text of the value, or porDefecto for Nothing and DBNull.</summary>
-    <Extension()>
     Public Function A_Texto_O(valor As Object, Optional porDefecto As String = "") As String
         If valor Is Nothing OrElse valor Is DBNull.Value Then Return porDefecto
         Return valor.ToString
@@ -313,7 +306,7 @@ Public Module Extensiones
     End Function
 
     <Extension()>
-    Public Sub ColocarEventosSeleccionarF12(ctrl As Windows.Forms.Control)
+    Public Sub ColocarEventosSeleccionarF12(ctrl As Windows.Forms.TextBoxBase)
         SW.Form.__Eventos.ColocarEventosSeleccionarF12(ctrl)
     End Sub
 
