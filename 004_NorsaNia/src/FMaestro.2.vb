@@ -1,5 +1,5 @@
 Imports DevExpress.XtraBars
-Imports WindowLayer
+Imports SW
 Imports StrLib
 
 Partial Public Class FMaestro
@@ -52,7 +52,7 @@ Partial Public Class FMaestro
 
         Catch ex As Exception
             ' Errors are reported here instead of propagating, so the popup still opens.
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -77,7 +77,7 @@ Partial Public Class FMaestro
                 Return
             End If
 
-            Dim formularioPadre As Form
+            Dim formularioPadre As System.Windows.Forms.Form
             ' Without a parent form, Nothing is passed as the owner.
             If Me.ParentForm Is Nothing Then
                 formularioPadre = Nothing
@@ -111,7 +111,7 @@ Partial Public Class FMaestro
             End If
             _maestro.WinDefinirStrInformes("", formularioPadre)
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
 
     End Sub

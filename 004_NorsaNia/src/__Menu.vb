@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports WindowLayer.SwDatabase
+Imports SW.__DB
 Imports StrExtensiones.Extensiones
 
 ''' <summary>
@@ -83,7 +83,7 @@ Public Class __Menu
 
             Return Nothing
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
             Return Nothing
         End Try
     End Function
@@ -144,13 +144,13 @@ Public Class __Menu
                     If item.Tag Is Nothing Then
                         __EliminarMenus(menu, tipo, item)
                     Else
-                        Dim tag = item.Tag.ToString() : If tag.Length > 5 Then If tag.Substring(0, 5) = "~" & tipo & "~@" Then items.Remove(item)
+                        Dim tag = item.Tag.ToString() : If tag.Length > 5 Then If tag.StartsWith("~" & tipo & "~@") Then items.Remove(item)
                     End If
                 Next
             End If
             Return True
         Catch ex As Exception
-            WindowLayer.Util.MostrarError(ex, "")
+            SW.Util.MostrarError(ex, "")
         End Try
     End Function
 End Class
