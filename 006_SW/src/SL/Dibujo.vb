@@ -53,6 +53,46 @@ Public Class Dibujo
         If texto <> "" Then DibujaTexto(g, If(pincelTexto, Brushes.Black), If(fuente, SystemFonts.DefaultFont), texto, rect.X + x, rect.Y + y)
     End Sub
 
+    ''' <summary>The image of the file, read so that the file stays free; Nothing when it is no image.</summary>
+    Public Shared Function DimeImagen(archivo As String) As Image
+        Try
+            If Not IO.File.Exists(archivo) Then Return Nothing
+            Using ms As New IO.MemoryStream(IO.File.ReadAllBytes(archivo))
+                Return New Bitmap(Image.FromStream(ms))
+            End Using
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>The largest size with the proportions of original that fits in caja.</summary>
+    Public Shared Function SizeProporcional(original As Size, caja As Size) As Size
+        If original.Width <= 0 OrElse original.Height <= 0 Then Return Size.Empty
+        Dim k = Math.Min(caja.Width / original.Width, caja.Height / original.Height)
+        Return New Size(CInt(Math.Floor(original.Width * k)), CInt(Math.Floor(original.Height * k)))
+    End Function
+
+    Public Class Relleno
+        ''' <summary>Paints with color the area of the bitmap around (x, y) that has the colour of that point.</summary>
+        Public Shared Sub UnsafeFloodFill(bmp As Bitmap, x As Integer, y As Integer, color As Color)
+            If x < 0 OrElse y < 0 OrElse x >= bmp.Width OrElse y >= bmp.Height Then Return
+            Dim origen = bmp.GetPixel(x, y).ToArgb
+            If origen = color.ToArgb Then Return
+            Dim pila As New Stack(Of Point)
+            pila.Push(New Point(x, y))
+            While pila.Count > 0
+                Dim p = pila.Pop
+                If p.X < 0 OrElse p.Y < 0 OrElse p.X >= bmp.Width OrElse p.Y >= bmp.Height Then Continue While
+                If bmp.GetPixel(p.X, p.Y).ToArgb <> origen Then Continue While
+                bmp.SetPixel(p.X, p.Y, color)
+                pila.Push(New Point(p.X + 1, p.Y))
+                pila.Push(New Point(p.X - 1, p.Y))
+                pila.Push(New Point(p.X, p.Y + 1))
+                pila.Push(New Point(p.X, p.Y - 1))
+            End While
+        End Sub
+    End Class
+
     Public Class Colores
         ''' <summary>A colour from its name ("Red"), "#RRGGBB" or its ARGB number; Empty when unknown.</summary>
         Public Shared Function ColorPorNombre(nombre As String) As Color
