@@ -12,6 +12,7 @@ Public Class DbTests
     Private ReadOnly _db As SW.__DB
 
     Public Sub New()
+        SW.Util.lanzarExcepcion = True
         _db = New SW.__DB(SL.__DB.TiposConexion.SqlServer, "database=" & _nombre & ";server=SRV;Integrated Security=SSPI;", "Pruebas", Nothing, "", "", 45, "")
         Assert.True(_db.Conectar)
         Assert.NotEqual(0, _db.EjecutarSql("CREATE TABLE dbo.T_Pruebas (Id int IDENTITY(1,1) NOT NULL, Codigo varchar(10) NOT NULL, Nombre nvarchar(50) NULL, " &
@@ -134,6 +135,22 @@ Public Class DbTests
         Finally
             CultureInfo.CurrentCulture = cultura
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub RejillaGrabaLosCambios()
+        Nuevo("G1", "uno", 1, Now)
+        Nuevo("G2", "dos", 2, Now)
+        Dim ds As DataSet = Nothing
+        Using grid As New DataGridView
+            Assert.True(_db.DataGr_RellenaLista(grid, ds, "SELECT Id, Codigo, Nombre FROM T_Pruebas ORDER BY Id"))
+            ds.Tables(0).Rows(0)("Nombre") = "cambiado"
+            ds.Tables(0).Rows(1).Delete()
+            ds.Tables(0).Rows.Add(Nothing, "G3", "tres")
+            Assert.True(_db.DataGr_GrabaCambios(grid, ds, False))
+        End Using
+        Assert.Equal("cambiado", _db.DimeValorCampo("SELECT Nombre FROM T_Pruebas WHERE Codigo='G1'"))
+        Assert.Equal("G1,G3", String.Join(",", _db.DataTable("SELECT Codigo FROM T_Pruebas ORDER BY Id").AsEnumerable.Select(Function(r) r(0).ToString)))
     End Sub
 
     <Fact>
