@@ -138,6 +138,21 @@ Public Class DbTests
     End Sub
 
     <Fact>
+    Public Sub ConexionSQLite()
+        Dim archivo As String = Path.Combine(Path.GetTempPath(), _nombre & ".sqlite")
+        Dim db As New SW.__DB(SL.__DB.TiposConexion.SQLite, archivo, "", Nothing, "", "", 45, "")
+        Try
+            Assert.True(db.Conectar)
+            db.EjecutarSql("CREATE TABLE C_Relojes (Id INTEGER PRIMARY KEY AUTOINCREMENT, Reloj VARCHAR(25), Alta DATETIME)")
+            Assert.Equal(1, db.NuevoRegistro("C_Relojes", {"Reloj", "Alta"}, {"R1", New Date(2024, 5, 1)}, "Id", Nothing))
+            Assert.Equal("R1", db.DimeValorCampo("SELECT Reloj FROM C_Relojes WHERE Alta=" & db.SQL.A_Fecha(New Date(2024, 5, 1))))
+        Finally
+            db.Conexion.Close()
+            File.Delete(archivo)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RejillaGrabaLosCambios()
         Nuevo("G1", "uno", 1, Now)
         Nuevo("G2", "dos", 2, Now)
