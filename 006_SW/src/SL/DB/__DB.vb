@@ -446,6 +446,12 @@ Namespace SL
         Private Function Insertar(cmd As DbCommand, tabla As String, columnas As List(Of String), valores As List(Of String), mostrarError As Boolean, ByRef mensajeError As String) As Integer
             cmd.CommandText = "INSERT INTO " & tabla & " (" & String.Join(",", columnas) & ") VALUES (" & String.Join(",", valores) & ")"
             Try
+                If _tipo = TiposConexion.SqlServer Then
+                    ' SCOPE_IDENTITY only sees the insert of its own batch.
+                    cmd.CommandText &= ";" & vbCrLf & SqlIdentidad()
+                    Dim nuevo As Long = __A_Long(cmd.ExecuteScalar())
+                    Return If(nuevo > 0, CInt(nuevo), 1)
+                End If
                 Dim n As Integer = cmd.ExecuteNonQuery()
                 If n <= 0 Then Return n
                 Dim si As String = SqlIdentidad()
