@@ -57,7 +57,10 @@ namespace SqlServerStandIn
                 foreach (var st in Split(Tokenize(batch), K.Semi))
                 {
                     Trim(st);
-                    if (st.Count > 0) outp.AddRange(Statement(st));
+                    if (st.Count == 0) continue;
+                    var text = Text(st);
+                    try { outp.AddRange(Statement(st)); }
+                    catch (Exception e) when (!(e is NotSupportedException)) { throw NS("statement not understood: " + (text.Length > 80 ? text.Substring(0, 80) + "..." : text)); }
                 }
             return new[] { string.Join(";\n", outp), _ddl ? "D" : "", string.Join(";", _attach) };
         }
