@@ -76,7 +76,7 @@ Namespace SL
                     End Select
                 End If
                 If t.Contains("fecha") OrElse t.Contains("date") OrElse t.Contains("hora") OrElse t.Contains("time") OrElse (t = "" AndAlso TypeOf valor Is Date) Then
-                    Return A_Fecha(valor, Not t.Contains("fecha") OrElse t.Contains("hora"))
+                    Return A_Fecha(valor, True)
                 End If
                 If t.Contains("bool") OrElse t.Contains("logico") OrElse (t = "" AndAlso TypeOf valor Is Boolean) Then Return If(__A_Boolean(valor), "1", "0")
                 If t.Contains("num") OrElse t.Contains("double") OrElse t.Contains("long") OrElse
