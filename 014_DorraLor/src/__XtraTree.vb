@@ -33,6 +33,7 @@ Public Class __XtraTree
                         If c IsNot Nothing Then c.Visible = False
                     Next
                 End If
+                .RefreshDataSource()
                 If expandir Then .ExpandAll()
             End With
             Return True
