@@ -3,10 +3,10 @@ Public Class FDibal
     Private _Solicitando As Boolean
 
     Private Sub FDibal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Try 'IP 192.168.1.61
+        Try 'IP y puerto: My.Settings IpDibal y PuertoDibal
             ' If this fails, Visor stays Nothing and each request shows the resulting error in
             ' LRespuesta.
-            Visor = New VisorDibal("192.168.1.61", 1024)
+            Visor = New VisorDibal(My.Settings.IpDibal, My.Settings.PuertoDibal)
         Catch ex As Exception
         End Try
     End Sub

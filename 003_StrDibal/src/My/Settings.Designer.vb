@@ -39,6 +39,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>
+        Public ReadOnly Property IpDibal() As String
+            Get
+                Return CType(Me("IpDibal"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("1024")>
+        Public ReadOnly Property PuertoDibal() As Integer
+            Get
+                Return CType(Me("PuertoDibal"), Integer)
+            End Get
+        End Property
     End Class
 End Namespace
 

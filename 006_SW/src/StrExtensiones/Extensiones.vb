@@ -207,7 +207,7 @@ Public Module Extensiones
     Public Function STR_ReemplazaCodigosAscii(texto As String, Optional prefijo As String = "@<", Optional sufijo As String = ">") As String
         If String.IsNullOrEmpty(texto) Then Return If(texto, "")
         Dim patron = Regex.Escape(prefijo) & "(\d{1,3})" & Regex.Escape(sufijo)
-        Return Regex.Replace(texto, patron, Function(m) ChrW(CInt(m.Groups(1).Value) Mod 256).ToString)
+        Return Regex.Replace(texto, patron, Function(m) Chr(CInt(m.Groups(1).Value) Mod 256).ToString)
     End Function
 
     ''' <summary>Keyed hash of the text (HMAC-SHA256) as upper-case hexadecimal.</summary>

@@ -10,11 +10,11 @@ Public Class TcpIp
 ''' <summary>
 ''' Sends a text to a TCP server (a scale, a label printer, a PLC) and reads its answer.
 ''' Character codes in the text written as prefijo &amp; n &amp; sufijo ("@&lt;2&gt;") go out as
-''' that byte; the answer comes back as received. Text travels as ISO-8859-1, one byte per
-''' character.
+''' that byte; the answer comes back as received. Text travels in the Windows ANSI code page
+''' (1252), one byte per character, as VB's Chr and Asc read and write it.
 ''' </summary>
 Public Class ClienteTcp
-    Friend Shared ReadOnly Codificacion As Encoding = Encoding.GetEncoding(28591)
+    Friend Shared ReadOnly Codificacion As Encoding = Encoding.GetEncoding(1252)
 
     ''' <summary>The answer of the last EnviarDatos.</summary>
     Public Property Respuesta As String = ""
