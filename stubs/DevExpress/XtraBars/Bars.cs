@@ -16,9 +16,10 @@ namespace DevExpress.XtraBars
 {
     public enum BarDockStyle { None, Left, Top, Right, Bottom, Standalone }
     [Flags] public enum BarCanDockStyle { None = 0, Floating = 1, Left = 2, Top = 4, Right = 8, Bottom = 16, Standalone = 32, All = 63 }
-    public enum BarItemVisibility { Always, Never, OnlyInCustomizing, OnlyInRuntime }
+    public enum BarItemVisibility { Always, Never, OnlyInCustomizing, OnlyInRuntime, OnlyInMenus }
+    public enum CloseSubMenuOnClickMode { Default, True, False }
     public enum BarItemPaintStyle { Standard, Caption, CaptionInMenu, CaptionGlyph }
-    public enum BarItemLinkAlignment { Default, Left, Right }
+    public enum BarItemLinkAlignment { Default, Left, Right, Near = Left, Far = Right }
     public enum BarButtonStyle { Default, Check, DropDown, CheckDropDown }
     [Flags] public enum BarLinkUserDefines { None = 0, Caption = 1, Glyph = 2, PaintStyle = 4, Width = 8, KeyTip = 16, DropDownKeyTip = 32, RibbonStyle = 64 }
     public enum BarItemBorderStyle { None, Single, Lowered, Raised }
@@ -44,7 +45,9 @@ namespace DevExpress.XtraBars
         public int LargeImageIndex { get; set; } = -1;
         public bool AllowGlyphSkinning { get; set; }
         public object Images { get; set; }
+        public ImageUri ImageUri { get; } = new ImageUri();
     }
+    public partial class ImageUri { public string Uri { get; set; } }
 
     public partial class BarShortcut
     {
@@ -102,7 +105,7 @@ namespace DevExpress.XtraBars
         public event ItemClickEventHandler ItemClick;
         public event ItemClickEventHandler ItemPress;
         public event ItemClickEventHandler ItemDoubleClick;
-        public bool IsVisible => visibility == BarItemVisibility.Always || visibility == BarItemVisibility.OnlyInRuntime;
+        public bool IsVisible => visibility == BarItemVisibility.Always || visibility == BarItemVisibility.OnlyInRuntime || visibility == BarItemVisibility.OnlyInMenus;
 
         /// <summary>Raises ItemClick of the item and of its manager.</summary>
         public virtual void PerformClick() => OnClick(Links.Count > 0 ? Links[0] : null);
@@ -138,8 +141,9 @@ namespace DevExpress.XtraBars
             var link = t.Tag as BarItemLink;
             t.Text = link?.UserCaption ?? caption;
             t.Enabled = enabled;
-            t.Visible = IsVisible && (link == null || link.Visible);
+            t.Visible = IsVisible && (link == null || link.Visible) && (visibility != BarItemVisibility.OnlyInMenus || t is ToolStripMenuItem);
             t.ToolTipText = hint ?? (SuperTip?.ToString());
+            t.AutoToolTip = t.ToolTipText != null;
             var img = ImageOptions.Image ?? ImageOptions.LargeImage ?? ImageOptions.SvgImage?.Render(ImageOptions.SvgImageSize.IsEmpty ? new Size(16, 16) : ImageOptions.SvgImageSize);
             t.Image = img;
             if (!(t is ToolStripMenuItem) && !(t is ToolStripControlHost))
@@ -196,6 +200,7 @@ namespace DevExpress.XtraBars
         public bool BindableChecked { get => Checked; set => Checked = value; }
         public BarCheckStyles CheckStyle { get; set; }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
+        public CloseSubMenuOnClickMode CloseSubMenuOnClickMode { get; set; }
         public event ItemClickEventHandler CheckedChanged;
         internal override void OnClick(BarItemLink link)
         {
@@ -480,7 +485,8 @@ namespace DevExpress.XtraBars
         public BarItemLinkCollection ItemLinks { get; }
         public BarAndDockingController Controller { get; set; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public bool Visible { get => visible; set { visible = value; if (Strip != null) Strip.Visible = value; } }
+        public bool Visible { get => visible; set { if (visible == value) return; visible = value; if (Strip != null) Strip.Visible = value; VisibleChanged?.Invoke(this, EventArgs.Empty); } }
+        public event EventHandler VisibleChanged;
         public bool IsMainMenu => Manager != null && Manager.MainMenu == this;
         public bool IsStatusBar => Manager != null && Manager.StatusBar == this;
         internal bool IsMenu => IsMainMenu;
@@ -686,6 +692,7 @@ namespace DevExpress.XtraBars
         public Ribbon.RibbonControl Ribbon { get; set; }
         public BarItemLinkCollection ItemLinks { get; }
         public LinksInfo LinksPersistInfo { get; } = new LinksInfo();
+        public string Name { get; set; }
         public string MenuCaption { get; set; }
         public bool ShowCaption { get; set; }
         public MenuDrawMode MenuDrawMode { get; set; }
