@@ -298,13 +298,21 @@ Public Module Extensiones
     End Function
 #End Region
 
-#Region "Controles"
+#Region "Combos"
     ''' <summary>The code of the chosen item: the text before the first space.</summary>
     <Extension()>
     Public Function CodigoSeleccionado(combo As Windows.Forms.ComboBox, Optional porDefecto As String = "") As String
         Return SW.Form.Control.Combo.CodigoSeleccionado(combo, porDefecto)
     End Function
+#End Region
+End Module
 
+''' <summary>
+''' Extensions on controls, apart from Extensiones so that a file importing both
+''' StrExtensiones.Extensiones and SW.Form.__Eventos calls ColocarEventosSeleccionarF12 unambiguously.
+''' </summary>
+Public Module ExtensionesControles
+#Region "Controles"
     <Extension()>
     Public Sub ColocarEventosSeleccionarF12(ctrl As Windows.Forms.TextBoxBase)
         SW.Form.__Eventos.ColocarEventosSeleccionarF12(ctrl)
@@ -330,7 +338,6 @@ Public Module Extensiones
         Return SW.Form.Control.LV.BuscarTexto(lv, texto, desdeSiguiente)
     End Function
 #End Region
-
 End Module
 
 ''' <summary>
