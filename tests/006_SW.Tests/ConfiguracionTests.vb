@@ -29,6 +29,11 @@ Public Class ConfiguracionTests
         Assert.Equal("SQL", otra.LeerClave("TipoConexion", "OTRO", False))
         Assert.Equal("x", otra.LeerClave("Cadena", "x", False))
         Assert.EndsWith("App_Pruebas.ini", otra.Archivo)
+        ' The settings window saves the grid's rows as the whole file.
+        Assert.True(otra.GrabarClaves({New KeyValuePair(Of String, String)("Servidor", "S1")}))
+        Dim tercera As New StrConfig.__Config("App", "Pruebas", "", carpeta, Nothing)
+        Assert.Equal({"Servidor"}, tercera.Claves.Keys.ToArray)
+        Assert.Equal("S1", tercera.LeerClave("Servidor"))
     End Sub
 
     <Fact>

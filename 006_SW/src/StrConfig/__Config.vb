@@ -39,9 +39,37 @@ Public Class __Config
         Return porDefecto
     End Function
 
+    ''' <summary>The keys and values read or written so far, in file order.</summary>
+    Public ReadOnly Property Claves As IReadOnlyDictionary(Of String, String)
+        Get
+            Return _valores
+        End Get
+    End Property
+
+    ''' <summary>A new settings window over this file's keys (the caller shows it).</summary>
+    Public ReadOnly Property frmConfiguracion As FConfiguracion
+        Get
+            Return New FConfiguracion(Me)
+        End Get
+    End Property
+
+    ''' <summary>Replaces every key by the given ones and writes the file; False when it cannot be written.</summary>
+    Public Function GrabarClaves(valores As IEnumerable(Of KeyValuePair(Of String, String))) As Boolean
+        Dim lista = valores.ToList
+        _valores.Clear()
+        For Each kv In lista
+            _valores(kv.Key) = If(kv.Value, "")
+        Next
+        Return Escribir()
+    End Function
+
     ''' <summary>Sets the key and writes the file; False when it cannot be written.</summary>
     Public Function GrabarClave(clave As String, valor As String) As Boolean
         _valores(clave) = If(valor, "")
+        Return Escribir()
+    End Function
+
+    Private Function Escribir() As Boolean
         Try
             Dim carpeta = Path.GetDirectoryName(Archivo)
             If carpeta <> "" AndAlso Not Directory.Exists(carpeta) Then Directory.CreateDirectory(carpeta)
