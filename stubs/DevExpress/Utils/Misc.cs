@@ -284,7 +284,15 @@ namespace DevExpress.Skins
 namespace DevExpress.LookAndFeel
 {
     public enum LookAndFeelStyle { Flat, UltraFlat, Style3D, Office2003, Skin }
-    public enum SkinStyle { }
+    /// <summary>A skin name.</summary>
+    public partial class SkinStyle
+    {
+        SkinStyle(string name) { SkinName = name; }
+        public string SkinName { get; }
+        public static SkinStyle DevExpress { get; } = new SkinStyle("DevExpress Style");
+        public static SkinStyle Office2016Dark { get; } = new SkinStyle("Office 2016 Dark");
+        public override string ToString() => SkinName;
+    }
 
     /// <summary>Skin and style names: stored values (the look is that of Windows Forms).</summary>
     public partial class UserLookAndFeel : Skins.ISkinProvider
@@ -304,6 +312,7 @@ namespace DevExpress.LookAndFeel
         public void SetSkinStyle(string skinName) { SkinName = skinName; StyleChanged?.Invoke(this, EventArgs.Empty); }
         public void SetSkinStyle(string skinName, string palette) { ActiveSvgPaletteName = palette; SetSkinStyle(skinName); }
         public void SetSkinStyle(SkinSvgPalette palette) => SetSkinStyle(SkinName);
+        public void SetSkinStyle(SkinStyle skin) => SetSkinStyle(skin.SkinName);
         public void SetFlatStyle() => Style = LookAndFeelStyle.Flat;
         public void SetUltraFlatStyle() => Style = LookAndFeelStyle.UltraFlat;
         public void SetStyle3D() => Style = LookAndFeelStyle.Style3D;

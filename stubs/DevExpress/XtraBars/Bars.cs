@@ -82,6 +82,7 @@ namespace DevExpress.XtraBars
         public object Tag { get; set; }
         public string Hint { get => hint; set { hint = value; UpdateViews(); } }
         public string Description { get; set; }
+        public string ShortcutKeyDisplayString { get; set; }
         public BarItemImageOptions ImageOptions { get; } = new BarItemImageOptions();
         public Image Glyph { get => ImageOptions.Image; set => ImageOptions.Image = value; }
         public Image LargeGlyph { get => ImageOptions.LargeImage; set => ImageOptions.LargeImage = value; }
@@ -240,6 +241,7 @@ namespace DevExpress.XtraBars
             set { if (Equals(editValue, value)) return; editValue = value; foreach (var h in Views.OfType<ToolStripControlHost>()) if (h.Control is BaseEdit be && !Equals(be.EditValue, value)) be.EditValue = value; EditValueChanged?.Invoke(this, EventArgs.Empty); }
         }
         public int EditWidth { get; set; } = 100;
+        public Size Size { get => new Size(EditWidth, EditHeight); set { EditWidth = value.Width; EditHeight = value.Height; } }
         public int EditHeight { get; set; }
         public bool CanOpenEdit { get; set; } = true;
         public event EventHandler EditValueChanged;

@@ -1,5 +1,5 @@
-// Stand-in for DevExpress.XtraBars.Navigation (AccordionControl, shown as a Windows Forms TreeView), XtraTabbedMdi (the MDI children
-// stay ordinary MDI windows), Utils.Animation and the splash screen form.
+// Stand-in for DevExpress.XtraBars.Navigation (AccordionControl, shown as a Windows Forms TreeView), XtraTabbedMdi (a tab strip over the MDI
+// children), Utils.Animation, the splash screen form, and the Alerter and digital signature enums.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -154,12 +154,67 @@ namespace DevExpress.XtraBars.Navigation
 
 namespace DevExpress.XtraTabbedMdi
 {
-    /// <summary>Tabbed MDI: the MDI children stay ordinary MDI windows of MdiParent.</summary>
+    public partial class XtraMdiTabPage
+    {
+        internal XtraMdiTabPage(Form child) { MdiChild = child; }
+        public Form MdiChild { get; }
+        public string Text => MdiChild.Text;
+    }
+    public partial class MdiTabPageEventArgs : EventArgs
+    {
+        public MdiTabPageEventArgs(XtraMdiTabPage page) { Page = page; }
+        public XtraMdiTabPage Page { get; }
+    }
+    public delegate void MdiTabPageEventHandler(object sender, MdiTabPageEventArgs e);
+
+    /// <summary>Tabbed MDI: a tab strip over the MDI area lists the children of MdiParent (maximized windows); choosing a tab activates its window.</summary>
     public partial class XtraTabbedMdiManager : Component, ISupportInitialize
     {
-        public XtraTabbedMdiManager() { }
-        public XtraTabbedMdiManager(IContainer container) { container?.Add(this); }
-        public Form MdiParent { get; set; }
+        Form parent; readonly TabControl tabs = new TabControl { Dock = DockStyle.Top, Height = 24, Visible = false };
+        bool syncing;
+        public XtraTabbedMdiManager() { tabs.SelectedIndexChanged += (s, e) => { if (!syncing && tabs.SelectedTab?.Tag is XtraMdiTabPage p) p.MdiChild.Activate(); }; }
+        public XtraTabbedMdiManager(IContainer container) : this() { container?.Add(this); }
+        public List<XtraMdiTabPage> Pages { get; } = new List<XtraMdiTabPage>();
+        public XtraMdiTabPage SelectedPage { get => Pages.FirstOrDefault(p => p.MdiChild == parent?.ActiveMdiChild); set => value?.MdiChild.Activate(); }
+        public XtraTab.PageAppearances AppearancePage { get; } = new XtraTab.PageAppearances();
+        public event MdiTabPageEventHandler PageAdded;
+        public event MdiTabPageEventHandler PageRemoved;
+        public event EventHandler SelectedPageChanged;
+        public Form MdiParent
+        {
+            get => parent;
+            set
+            {
+                if (parent != null) parent.MdiChildActivate -= OnChildActivate;
+                parent = value;
+                if (value != null) { value.MdiChildActivate += OnChildActivate; if (!value.Controls.Contains(tabs)) value.Controls.Add(tabs); }
+            }
+        }
+        void OnChildActivate(object s, EventArgs e)
+        {
+            var child = parent.ActiveMdiChild;
+            if (child != null && Pages.All(p => p.MdiChild != child))
+            {
+                var page = new XtraMdiTabPage(child); Pages.Add(page);
+                child.WindowState = FormWindowState.Maximized;
+                child.FormClosed += (a, b) => { Pages.Remove(page); Sync(); PageRemoved?.Invoke(this, new MdiTabPageEventArgs(page)); };
+                child.TextChanged += (a, b) => Sync();
+                PageAdded?.Invoke(this, new MdiTabPageEventArgs(page));
+            }
+            Sync();
+            SelectedPageChanged?.Invoke(this, EventArgs.Empty);
+        }
+        void Sync()
+        {
+            syncing = true;
+            try
+            {
+                tabs.TabPages.Clear();
+                foreach (var p in Pages) { var t = new TabPage(p.Text) { Tag = p }; tabs.TabPages.Add(t); if (p.MdiChild == parent?.ActiveMdiChild) tabs.SelectedTab = t; }
+                tabs.Visible = Pages.Count > 0;
+            }
+            finally { syncing = false; }
+        }
         public Utils.ToolTipController ToolTipController { get; set; }
         public XtraTab.ClosePageButtonShowMode ClosePageButtonShowMode { get; set; }
         public Utils.DefaultBoolean ShowHeaderFocus { get; set; }
@@ -182,4 +237,14 @@ namespace DevExpress.XtraSplashScreen
         public SplashScreen() { FormBorderStyle = FormBorderStyle.None; StartPosition = FormStartPosition.CenterScreen; ShowInTaskbar = false; }
         public virtual void ProcessCommand(Enum cmd, object arg) { }
     }
+}
+
+namespace DevExpress.XtraBars.Alerter
+{
+    public enum AlertFormLocation { TopLeft, TopRight, BottomLeft, BottomRight }
+}
+
+namespace DevExpress.Office.DigitalSignatures
+{
+    public enum HashAlgorithmType { SHA1, SHA256, SHA384, SHA512 }
 }

@@ -699,6 +699,7 @@ namespace DevExpress.XtraEditors
         public int Position { get { try { return Convert.ToInt32(EditValue); } catch { return 0; } } set => EditValue = Math.Max(Properties.Minimum, Math.Min(Properties.Maximum, value)); }
         public event EventHandler PositionChanged;
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); PositionChanged?.Invoke(this, EventArgs.Empty); }
+        public bool ShowProgressInTaskBar { get; set; }
         public void PerformStep() => Position += Properties.Step;
         public void Increment(int value) => Position += value;
         public void Decrement(int value) => Position -= value;

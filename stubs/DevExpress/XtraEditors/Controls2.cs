@@ -505,9 +505,14 @@ namespace DevExpress.XtraEditors
         }
     }
 
-    public partial class SearchControl : TextEdit
+    /// <summary>A search box: a button editor whose clear button empties it.</summary>
+    public partial class SearchControl : ButtonEdit
     {
+        protected override ButtonPredefines? DefaultButtonKind => null;
+        protected override Repository.RepositoryItem CreateRepositoryItem() => new Repository.RepositoryItemSearchControl();
+        public new Repository.RepositoryItemSearchControl Properties => (Repository.RepositoryItemSearchControl)base.Properties;
         public Control Client { get; set; }
+        protected override void OnButtonClick(EditorButton b) { if (b is Repository.ClearButton) EditValue = null; base.OnButtonClick(b); }
     }
 }
 

@@ -314,6 +314,7 @@ namespace DevExpress.XtraEditors.Repository
         public RadioGroupItemsLayout ItemsLayout { get; set; }
         public RadioItemHorzAlignment ItemHorzAlignment { get; set; }
         public int FlowLayoutItemVertIndent { get; set; }
+        public System.Windows.Forms.Padding Padding { get; set; }
         public event EventHandler SelectedIndexChanged;
         internal void RaiseSelectedIndexChanged(object s) => SelectedIndexChanged?.Invoke(s, EventArgs.Empty);
         public override BaseEdit CreateEditor() => new RadioGroup();
@@ -359,6 +360,15 @@ namespace DevExpress.XtraEditors.Repository
         public bool IsFloatValue { get; set; } = true;
         public override BaseEdit CreateEditor() => new SpinEdit();
     }
+
+    public partial class RepositoryItemSearchControl : RepositoryItemButtonEdit
+    {
+        public bool ShowClearButton { get; set; } = true;
+        public bool ShowSearchButton { get; set; } = true;
+        public override BaseEdit CreateEditor() => new SearchControl();
+    }
+    public partial class ClearButton : EditorButton { public ClearButton() : base(ButtonPredefines.Clear) { } }
+    public partial class SearchButton : EditorButton { public SearchButton() : base(ButtonPredefines.Search) { } }
 
     public partial class RepositoryItemCollection : CollectionBase
     {

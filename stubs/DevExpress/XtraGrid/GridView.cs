@@ -445,6 +445,16 @@ namespace DevExpress.XtraGrid.Views.Grid
     public delegate void CalcRowHeightEventHandler(object sender, CalcRowHeightEventArgs e);
 }
 
+namespace DevExpress.XtraGrid.Views.Tile
+{
+    /// <summary>A tile view: shown as rows like a grid view (tiles are not drawn here).</summary>
+    public partial class TileView : Base.ColumnView
+    {
+        public TileView() { }
+        public TileView(GridControl grid) { GridControl = grid; }
+    }
+}
+
 namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
 {
     public enum GridHitTest { None, EmptyRow, Row, RowCell, RowIndicator, Column, ColumnPanel, GroupPanel, Footer, RowFooter, FilterPanel, ColumnEdge, ColumnButton, ColumnFilterButton, RowDetail, RowPreview, VScrollBar, HScrollBar }

@@ -84,6 +84,7 @@ namespace DevExpress.XtraLayout
         public LayoutControlItem(LayoutControl layout, Control control) { Control = control; }
         public Control Control { get => control; set { control = value; Changed(); } }
         public bool ContentVisible { get; set; } = true;
+        public ContentAlignment ControlAlignment { get; set; }
         public Size ControlMaxSize { get => MaxSize; set { MaxSize = value; SizeConstraintsType = SizeConstraintsType.Custom; Changed(); } }
         public Size ControlMinSize { get => MinSize; set { MinSize = value; SizeConstraintsType = SizeConstraintsType.Custom; Changed(); } }
         public ImageOptions ImageOptions { get; } = new ImageOptions();
@@ -156,7 +157,9 @@ namespace DevExpress.XtraLayout
         public TabbedControlGroup AddTabbedGroup() { var g = new TabbedControlGroup(); AddItem(g); return g; }
         public TabbedControlGroup AddTabbedGroup(BaseLayoutItem baseItem, InsertType type) { var g = new TabbedControlGroup(); AddItem(g, baseItem, type); return g; }
         public void Remove(BaseLayoutItem item) => Items.Remove(item);
+        public void RemoveAt(int index) => Items.Remove(Items[index]);
         public void Clear() => Items.Clear();
+        public Size CellSize { get; set; }
         public void BeginUpdate() { Owner?.BeginUpdate(); }
         public void EndUpdate() { Owner?.EndUpdate(); }
         public void BestFit() => Owner?.Arrange();
@@ -281,6 +284,7 @@ namespace DevExpress.XtraLayout
         public void BestFit() => Arrange();
 
         public LayoutControlItem AddItem(string text, Control control) => root.AddItem(text, control);
+        public Control GetControlByName(string name) => All(root).OfType<LayoutControlItem>().Select(i => i.Control).FirstOrDefault(c => c != null && c.Name == name);
         public LayoutControlItem GetItemByControl(Control c) => All(root).OfType<LayoutControlItem>().FirstOrDefault(i => i.Control == c);
         static IEnumerable<BaseLayoutItem> All(LayoutGroup g)
         {
@@ -324,6 +328,21 @@ namespace DevExpress.XtraLayout
 
         int ArrangeGroup(LayoutGroup g, Control host, Rectangle area, HashSet<Control> shown)
         {
+            if (g.LayoutMode == LayoutMode.Flow)
+            {
+                // Flow: items of CellSize (or their own size) left to right, wrapping at the right edge.
+                int fx = area.X + Gap, fy = area.Y + Gap, lineH = 0;
+                foreach (BaseLayoutItem it in g.Items)
+                {
+                    if (!it.Visible) continue;
+                    var cs = !g.CellSize.IsEmpty ? g.CellSize : !it.MaxSize.IsEmpty ? it.MaxSize : new Size(120, RowMin);
+                    if (fx + cs.Width > area.Right && fx > area.X + Gap) { fx = area.X + Gap; fy += lineH + Gap; lineH = 0; }
+                    int ih = ArrangeItem(it, host, new Rectangle(fx, fy, cs.Width, 0), 0, shown);
+                    if (it is LayoutControlItem li && li.Control != null && !g.CellSize.IsEmpty) { li.Control.Height = cs.Height; ih = cs.Height; }
+                    lineH = Math.Max(lineH, ih); fx += cs.Width + Gap;
+                }
+                return fy + lineH + Gap - area.Y;
+            }
             int y = area.Y + Gap;
             int labelW = 0;
             foreach (var it in g.Items.Cast<BaseLayoutItem>().OfType<LayoutControlItem>()) if (it.Visible && it.TextVisible && it.Text != "")
