@@ -6,6 +6,9 @@ using System.Windows.Forms;
 
 namespace DevExpress.Utils.Menu
 {
+    /// <summary>What shows the menus of editors and grids: a BarManager or a RibbonControl.</summary>
+    public interface IDXMenuManager { }
+
     public partial class DXMenuItem
     {
         public DXMenuItem() { }

@@ -572,7 +572,7 @@ namespace DevExpress.XtraBars
     }
 
     /// <summary>Bars, menus and items of a form. Bars are built when initialisation ends (EndInit/ForceInitialize) and rebuilt when their links change.</summary>
-    public partial class BarManager : Component, ISupportInitialize
+    public partial class BarManager : Component, ISupportInitialize, Utils.Menu.IDXMenuManager
     {
         Control form; int init; bool built; Bar mainMenu, statusBar;
         public BarManager() { Bars = new Bars { Manager = this }; Items = new BarManagerItemsCollection { Manager = this }; }
@@ -753,6 +753,12 @@ namespace DevExpress.XtraBars.Ribbon.Gallery
     {
         public bool AllowHoverImages { get; set; }
         public int ColumnCount { get; set; }
+        public int RowCount { get; set; }
         public bool ShowItemText { get; set; }
+        public bool FixedHoverImageSize { get; set; }
+        public System.Drawing.Size ImageSize { get; set; }
+        public Utils.Locations ItemImageLocation { get; set; }
+        public GalleryAppearances Appearance { get; } = new GalleryAppearances();
     }
+    public partial class GalleryAppearances { public XtraBars.BarItemAppearances ItemCaptionAppearance { get; } = new XtraBars.BarItemAppearances(); }
 }

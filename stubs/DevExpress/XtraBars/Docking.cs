@@ -79,7 +79,7 @@ namespace DevExpress.XtraBars.Docking
         public List<string> TopZIndexControls { get; } = new List<string>();
         public DockingOptions DockingOptions { get; } = new DockingOptions();
         public BarAndDockingController Controller { get; set; }
-        public BarManager MenuManager { get; set; }
+        public Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public DockPanel ActivePanel { get; set; }
         public void BeginInit() { }
         public void EndInit()

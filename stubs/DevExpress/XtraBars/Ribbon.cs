@@ -97,7 +97,7 @@ namespace DevExpress.XtraBars.Ribbon
     }
 
     /// <summary>The ribbon: a tab control of pages above the form's client area.</summary>
-    public partial class RibbonControl : Control, ISupportInitialize
+    public partial class RibbonControl : Control, ISupportInitialize, Utils.Menu.IDXMenuManager
     {
         readonly TabControl tabs = new TabControl { Dock = DockStyle.Fill };
         int init;
@@ -142,7 +142,9 @@ namespace DevExpress.XtraBars.Ribbon
         public bool AutoHideEmptyItems { get; set; }
         public object Images { get; set; }
         public object LargeImages { get; set; }
-        public Control ApplicationButtonDropDownControl { get; set; }
+        public object ApplicationButtonDropDownControl { get; set; }
+        public BarItemLinkCollection PageHeaderItemLinks { get; } = new BarItemLinkCollection(null);
+        public BarItemLinkCollection QuickToolbarItemLinks => Toolbar.ItemLinks;
         public Image ApplicationIcon { get; set; }
         public string ApplicationButtonText { get; set; }
         public string ApplicationCaption { get; set; }
@@ -246,7 +248,6 @@ namespace DevExpress.XtraBars.Ribbon
     {
         public RibbonControl Ribbon { get; set; }
         public RibbonStatusBar StatusBar { get; set; }
-        public bool AllowFormGlass2 { get; set; }
         public Utils.DefaultBoolean AllowDisplayRibbon { get; set; }
         public RibbonVisibility RibbonVisibility { get; set; }
     }

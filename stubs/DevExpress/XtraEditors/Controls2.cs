@@ -27,7 +27,7 @@ namespace DevExpress.XtraEditors
         public FormIconOptions IconOptions { get; } = new FormIconOptions();
         public DefaultBoolean ShowMdiChildCaptionInParentTitle { get; set; }
         public bool AllowFormSkin { get; set; } = true;
-        public bool AllowFormGlass { get; set; }
+        public DefaultBoolean AllowFormGlass { get; set; }
         public FormBorderEffect FormBorderEffect { get; set; }
         public DefaultBoolean AllowMdiBar { get; set; }
         public bool IsMdiChildOf(Form f) => MdiParent == f;

@@ -51,7 +51,7 @@ namespace DevExpress.XtraGrid
         public GridLevelNode LevelTree { get; } = new GridLevelNode();
         public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
         public PersistentRepository ExternalRepository { get; set; }
-        public XtraBars.BarManager MenuManager { get; set; }
+        public Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public Utils.ToolTipController ToolTipController { get; set; }
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public bool UseEmbeddedNavigator { get; set; }

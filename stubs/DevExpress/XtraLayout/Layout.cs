@@ -263,7 +263,7 @@ namespace DevExpress.XtraLayout
         public OptionsItemText OptionsItemText { get; } = new OptionsItemText();
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public XtraBars.BarManager MenuManager { get; set; }
+        public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public bool AllowCustomization { get; set; } = true;
         public bool IsModified { get; set; }
         public event PopupMenuShowingEventHandler PopupMenuShowing;
