@@ -17,7 +17,6 @@ namespace DevExpress.XtraBars
     public enum BarDockStyle { None, Left, Top, Right, Bottom, Standalone }
     [Flags] public enum BarCanDockStyle { None = 0, Floating = 1, Left = 2, Top = 4, Right = 8, Bottom = 16, Standalone = 32, All = 63 }
     public enum BarItemVisibility { Always, Never, OnlyInCustomizing, OnlyInRuntime, OnlyInMenus }
-    public enum CloseSubMenuOnClickMode { Default, True, False }
     public enum BarItemPaintStyle { Standard, Caption, CaptionInMenu, CaptionGlyph }
     public enum BarItemLinkAlignment { Default, Left, Right, Near = Left, Far = Right }
     public enum BarButtonStyle { Default, Check, DropDown, CheckDropDown }
@@ -201,7 +200,7 @@ namespace DevExpress.XtraBars
         public bool BindableChecked { get => Checked; set => Checked = value; }
         public BarCheckStyles CheckStyle { get; set; }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
-        public CloseSubMenuOnClickMode CloseSubMenuOnClickMode { get; set; }
+        public DefaultBoolean CloseSubMenuOnClickMode { get; set; }
         public event ItemClickEventHandler CheckedChanged;
         internal override void OnClick(BarItemLink link)
         {
@@ -376,6 +375,13 @@ namespace DevExpress.XtraBars
         public void ShowEditor() => ActiveEditor?.Focus();
     }
 
+    /// <summary>A link of a sub-menu item; OpenMenu drops its menu down.</summary>
+    public partial class BarSubItemLink : BarItemLink
+    {
+        internal BarSubItemLink(BarItem item, BarItemLinkCollection owner) : base(item, owner) { }
+        public void OpenMenu() { foreach (var v in Item.Views.OfType<ToolStripDropDownItem>()) if (v.Tag == this && v.Owner != null && v.Owner.Visible) { v.ShowDropDown(); return; } }
+    }
+
     public partial class BarItemLinkCollection : IEnumerable
     {
         readonly List<BarItemLink> links = new List<BarItemLink>();
@@ -393,7 +399,7 @@ namespace DevExpress.XtraBars
         public void AddRange(BarItem[] items) { foreach (var i in items) Add(i); }
         public BarItemLink Insert(int index, BarItem item)
         {
-            var l = new BarItemLink(item, this);
+            var l = item is BarCustomContainerItem ? new BarSubItemLink(item, this) : new BarItemLink(item, this);
             links.Insert(index, l);
             if (!item.Links.links.Contains(l)) item.Links.links.Add(l);
             var m = OwnerBar?.Manager ?? OwnerItem?.Manager ?? OwnerPopup?.Manager;

@@ -1,5 +1,5 @@
 // Stand-in for DevExpress.XtraBars.Navigation (AccordionControl, shown as a Windows Forms TreeView), XtraTabbedMdi (a tab strip over the MDI
-// children), Utils.Animation, the splash screen form, and the Alerter and digital signature enums.
+// children), Utils.Animation, the splash screen form, the alert window and the digital signature enum.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -242,6 +242,42 @@ namespace DevExpress.XtraSplashScreen
 namespace DevExpress.XtraBars.Alerter
 {
     public enum AlertFormLocation { TopLeft, TopRight, BottomLeft, BottomRight }
+    public partial class AlertClickEventArgs : EventArgs
+    {
+        public AlertClickEventArgs(string caption, string text, string hotTrackedText) { Caption = caption; Text = text; HotTrackedText = hotTrackedText; }
+        public string Caption { get; }
+        public string Text { get; }
+        public string HotTrackedText { get; }
+    }
+    public delegate void AlertClickEventHandler(object sender, AlertClickEventArgs e);
+
+    /// <summary>A small window that shows a caption and a text for a while in a corner of the screen.</summary>
+    public partial class AlertControl : Component
+    {
+        public AlertControl() { }
+        public AlertControl(IContainer container) { container?.Add(this); }
+        public int AutoFormDelay { get; set; } = 5000;
+        public AlertFormLocation FormLocation { get; set; } = AlertFormLocation.BottomRight;
+        public event AlertClickEventHandler AlertClick;
+        public void Show(Form owner, string caption, string text) => Show(owner, caption, text, "", null);
+        public void Show(Form owner, string caption, string text, string hotTrackedText, Image image)
+        {
+            var f = new Form { FormBorderStyle = FormBorderStyle.FixedToolWindow, ShowInTaskbar = false, TopMost = true, Text = caption, Size = new Size(320, 120), StartPosition = FormStartPosition.Manual };
+            var l = new Label { Dock = DockStyle.Fill, Text = text + (string.IsNullOrEmpty(hotTrackedText) ? "" : Environment.NewLine + hotTrackedText), Padding = new Padding(6) };
+            if (image != null) { l.Image = image; l.ImageAlign = ContentAlignment.MiddleLeft; }
+            l.Click += (s, e) => AlertClick?.Invoke(this, new AlertClickEventArgs(caption, text, hotTrackedText));
+            f.Controls.Add(l);
+            var a = Screen.PrimaryScreen.WorkingArea;
+            bool right = FormLocation == AlertFormLocation.TopRight || FormLocation == AlertFormLocation.BottomRight;
+            bool bottom = FormLocation == AlertFormLocation.BottomLeft || FormLocation == AlertFormLocation.BottomRight;
+            f.Location = new Point(right ? a.Right - f.Width : a.Left, bottom ? a.Bottom - f.Height : a.Top);
+            var t = new Timer { Interval = Math.Max(AutoFormDelay, 1) };
+            t.Tick += (s, e) => { t.Dispose(); f.Close(); };
+            f.FormClosed += (s, e) => t.Dispose();
+            f.Show(owner);
+            t.Start();
+        }
+    }
 }
 
 namespace DevExpress.Office.DigitalSignatures

@@ -92,8 +92,14 @@ namespace DevExpress.XtraBars.Ribbon
     {
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection(null);
         public bool ShowCustomizeItem { get; set; } = true;
-        public void SaveLayoutToXml(string path) => System.IO.File.WriteAllText(path, "<Toolbar/>");
-        public void RestoreLayoutFromXml(string path) { }
+        /// <summary>The quick access toolbar layout file keeps the names of its items; restoring it removes the links of items it does not name.</summary>
+        public void SaveLayoutToXml(string path) =>
+            new System.Xml.Linq.XDocument(new System.Xml.Linq.XElement("Toolbar", ItemLinks.Cast<BarItemLink>().Select(l => new System.Xml.Linq.XElement("Item", new System.Xml.Linq.XAttribute("Name", l.Item.Name ?? ""))))).Save(path);
+        public void RestoreLayoutFromXml(string path)
+        {
+            var names = System.Xml.Linq.XDocument.Load(path).Root.Elements("Item").Select(e => (string)e.Attribute("Name")).ToList();
+            foreach (var l in ItemLinks.Cast<BarItemLink>().Where(l => !names.Contains(l.Item.Name ?? "")).ToArray()) ItemLinks.Remove(l);
+        }
     }
 
     /// <summary>The ribbon: a tab control of pages above the form's client area.</summary>
@@ -162,12 +168,16 @@ namespace DevExpress.XtraBars.Ribbon
         public void BeginInit() => init++;
         public void EndInit() { if (init > 0) init--; RebuildTabs(); }
         public void ForceInitialize() => RebuildTabs();
-        /// <summary>Saves which page is selected; the page list itself comes from the code.</summary>
-        public void SaveLayoutToXml(string path) => new System.Xml.Linq.XElement("Ribbon", new System.Xml.Linq.XAttribute("SelectedPage", SelectedPage?.Name ?? "")).Save(path);
+        /// <summary>The ribbon layout file keeps which pages are visible.</summary>
+        public void SaveLayoutToXml(string path) =>
+            new System.Xml.Linq.XDocument(new System.Xml.Linq.XElement("Ribbon", Pages.Cast<RibbonPage>().Select(p => new System.Xml.Linq.XElement("Page", new System.Xml.Linq.XAttribute("Name", p.Name ?? ""), new System.Xml.Linq.XAttribute("Visible", p.Visible))))).Save(path);
         public void RestoreLayoutFromXml(string path)
         {
-            var n = (string)System.Xml.Linq.XElement.Load(path).Attribute("SelectedPage");
-            var p = Pages.Cast<RibbonPage>().FirstOrDefault(x => x.Name == n); if (p != null) SelectedPage = p;
+            foreach (var e in System.Xml.Linq.XDocument.Load(path).Root.Elements("Page"))
+            {
+                var p = Pages.Cast<RibbonPage>().FirstOrDefault(x => x.Name == (string)e.Attribute("Name"));
+                if (p != null) p.Visible = (bool)e.Attribute("Visible");
+            }
         }
 
         internal void RebuildTabs()

@@ -413,7 +413,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void MakeRowVisible(int rowHandle, bool invalidate) => MakeRowVisible(rowHandle);
         public void MakeColumnVisible(GridColumn column) { }
         public void ShowFindPanel() { OptionsFind.AlwaysVisible = true; }
-        public bool IsFindPanelVisible => OptionsFind.AlwaysVisible;
+        public bool IsFindPanelVisible => OptionsFind.AlwaysVisible || FindFilterText != "";
         public void CancelSelection() => ClearSelection();
         /// <summary>Adds a new unbound column (hidden until the caller shows it).</summary>
         public GridColumn AddUnboundColumn()

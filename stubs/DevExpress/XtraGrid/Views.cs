@@ -756,15 +756,32 @@ namespace DevExpress.XtraGrid.Views.Base
         // ---- output ----
         public override void ExportToCsv(string path) => GridControlExport.Write(this, path, ";", false);
         public void ExportToText(string path) => GridControlExport.Write(this, path, "\t", false);
-        /// <summary>Writes the rows as an RTF document, one tab-separated line per row.</summary>
+        /// <summary>Writes the visible rows as an RTF table, captions first.</summary>
         public void ExportToRtf(string path)
         {
+            var cols = VisibleColumnsOrdered();
             var sb = new System.Text.StringBuilder(@"{\rtf1\ansi\deff0{\fonttbl{\f0 Arial;}}\fs18 ");
-            foreach (var r in XtraPrinting.ExportHelper.Table(this)) sb.Append(string.Join("\\tab ", r.Select(Rtf)) + "\\par\r\n");
+            void Row(Func<GridColumn, string> text)
+            {
+                sb.Append(@"\trowd");
+                for (int c = 1; c <= cols.Count; c++) sb.Append(@"\cellx").Append(c * 1800);
+                foreach (var col in cols) sb.Append(Rtf(text(col))).Append(@"\cell ");
+                sb.Append(@"\row ");
+            }
+            Row(c => c.GetCaption());
+            for (int r = 0; r < RowCount; r++) { int h = r; Row(c => GetRowCellDisplayText(h, c)); }
             sb.Append("}");
-            File.WriteAllText(path, sb.ToString(), System.Text.Encoding.GetEncoding(1252));
+            File.WriteAllText(path, sb.ToString(), System.Text.Encoding.ASCII);
         }
-        static string Rtf(string s) { var sb = new System.Text.StringBuilder(); foreach (var ch in s ?? "") sb.Append(ch == '\\' || ch == '{' || ch == '}' ? "\\" + ch : ch > 127 ? "\\u" + (int)ch + "?" : ch.ToString()); return sb.ToString(); }
+        static string Rtf(string s)
+        {
+            var sb = new System.Text.StringBuilder();
+            foreach (char ch in s ?? "")
+                if (ch == '\\' || ch == '{' || ch == '}') sb.Append('\\').Append(ch);
+                else if (ch > 127) sb.Append(@"\u").Append((int)ch).Append('?');
+                else sb.Append(ch);
+            return sb.ToString();
+        }
         public override void ExportToHtml(string path) => GridControlExport.Write(this, path, "", true);
         public override void ExportToXls(string path) => XtraPrinting.ExportHelper.WriteXlsx(this, path);
         public override void ExportToXlsx(string path) => XtraPrinting.ExportHelper.WriteXlsx(this, path);

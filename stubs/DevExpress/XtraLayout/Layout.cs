@@ -153,8 +153,10 @@ namespace DevExpress.XtraLayout
         int RowStart(int i) { while (i > 0 && Items[i].RowWith == Items[i - 1]) i--; return i; }
         public LayoutControlGroup AddGroup() => AddGroup("");
         public LayoutControlGroup AddGroup(string text) { var g = new LayoutControlGroup { Text = text }; AddItem(g); return g; }
+        public LayoutControlGroup AddGroup(LayoutControlGroup group) { AddItem(group); return group; }
         public LayoutControlGroup AddGroup(string text, BaseLayoutItem baseItem, InsertType type) { var g = new LayoutControlGroup { Text = text }; AddItem(g, baseItem, type); return g; }
         public TabbedControlGroup AddTabbedGroup() { var g = new TabbedControlGroup(); AddItem(g); return g; }
+        public TabbedControlGroup AddTabbedGroup(TabbedControlGroup group) { AddItem(group); return group; }
         public TabbedControlGroup AddTabbedGroup(BaseLayoutItem baseItem, InsertType type) { var g = new TabbedControlGroup(); AddItem(g, baseItem, type); return g; }
         public void Remove(BaseLayoutItem item) => Items.Remove(item);
         public void RemoveAt(int index) => Items.Remove(Items[index]);
@@ -220,6 +222,7 @@ namespace DevExpress.XtraLayout
         internal void RaiseSelected(LayoutGroup prev, LayoutGroup now) => SelectedPageChanged?.Invoke(this, new LayoutTabPageChangedEventArgs(prev, now));
         public LayoutControlGroup AddTabPage() => AddTabPage("");
         public LayoutControlGroup AddTabPage(string text) { var g = new LayoutControlGroup { Text = text }; TabPages.Add(g); return g; }
+        public LayoutControlGroup AddTabPage(LayoutControlGroup page) { TabPages.Add(page); return page; }
         public LayoutControlGroup InsertTabPage(int index, string text) { var g = AddTabPage(text); TabPages.Remove(g); TabPages.InnerInsert(index, g); Owner?.Arrange(); return g; }
     }
     public partial class TabbedGroupPageCollection { internal void InnerInsert(int i, LayoutControlGroup g) { List.Insert(i, g); } }
@@ -229,7 +232,7 @@ namespace DevExpress.XtraLayout
     public partial class OptionsCustomizationForm
     {
         public bool ShowPropertyGrid { get; set; }
-        public Rectangle DesignTimeCustomizationFormPositionAndSize { get; set; }
+        public Rectangle? DesignTimeCustomizationFormPositionAndSize { get; set; }
         public bool ShowLoadButton { get; set; } = true;
         public bool ShowSaveButton { get; set; } = true;
     }

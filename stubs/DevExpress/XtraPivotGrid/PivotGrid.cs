@@ -1,7 +1,10 @@
-// Stand-in for DevExpress.XtraPivotGrid.PivotGridControl: holds its data source and fields and shows the rows in a DataGridView.
+// Stand-in for DevExpress.XtraPivotGrid.PivotGridControl: holds its data source and fields and shows the rows in a DataGridView;
+// its layout file keeps the columns' order and visibility.
 using System.Collections;
 using System.ComponentModel;
+using System.Linq;
 using System.Windows.Forms;
+using System.Xml.Linq;
 
 namespace DevExpress.XtraPivotGrid
 {
@@ -36,6 +39,20 @@ namespace DevExpress.XtraPivotGrid
         public PivotGridFieldCollection Fields { get; } = new PivotGridFieldCollection();
         public void RetrieveFields() { Fields.Clear(); if (dataSource != null) foreach (PropertyDescriptor pd in ListBindingHelper.GetListItemProperties(dataSource)) Fields.Add(pd.Name, PivotArea.FilterArea); }
         public void RefreshData() { grid.DataSource = null; grid.DataSource = dataSource; }
+        /// <summary>Writes the order and visibility of the columns.</summary>
+        public void SaveLayoutToXml(string path) =>
+            new XDocument(new XElement("Pivot", grid.Columns.Cast<DataGridViewColumn>().Select(c =>
+                new XElement("Field", new XAttribute("Name", c.DataPropertyName), new XAttribute("Index", c.DisplayIndex), new XAttribute("Visible", c.Visible))))).Save(path);
+        public void RestoreLayoutFromXml(string path)
+        {
+            foreach (var e in XDocument.Load(path).Root.Elements("Field"))
+            {
+                var c = grid.Columns.Cast<DataGridViewColumn>().FirstOrDefault(x => x.DataPropertyName == (string)e.Attribute("Name"));
+                if (c == null) continue;
+                c.Visible = (bool)e.Attribute("Visible");
+                c.DisplayIndex = System.Math.Min((int)e.Attribute("Index"), grid.Columns.Count - 1);
+            }
+        }
         public void BeginInit() { }
         public void EndInit() { }
     }

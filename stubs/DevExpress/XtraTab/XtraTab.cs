@@ -54,6 +54,8 @@ namespace DevExpress.XtraTab
         public ClosePageButtonShowMode ClosePageButtonShowMode { get; set; }
         public TabButtonShowMode HeaderButtonsShowMode { get; set; }
         public object Images { get; set; }
+        /// <summary>Space around the pages (TabControl's own Padding is a point).</summary>
+        public new System.Windows.Forms.Padding Padding { get; set; }
         public XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public XtraEditors.Controls.BorderStyles BorderStylePage { get; set; }
         public XtraEditors.Controls.BorderStyles PaintStyleName { get; set; }

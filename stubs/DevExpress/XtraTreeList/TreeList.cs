@@ -104,6 +104,8 @@ namespace DevExpress.XtraTreeList
             view.DragDrop += (s, e) => { OnDragDrop(e); DropNode(e); };
         }
         public TreeListNodes Nodes { get; }
+        public override bool AllowDrop { get => view.AllowDrop; set => view.AllowDrop = value; }
+        internal int NextId;
         public TreeListColumnCollection Columns { get; }
         public TreeListOptionsView OptionsView { get; } = new TreeListOptionsView();
         public TreeListOptionsBehavior OptionsBehavior { get; } = new TreeListOptionsBehavior();
@@ -186,7 +188,7 @@ namespace DevExpress.XtraTreeList
             BeginUpdate();
             try
             {
-                Nodes.Clear();
+                Nodes.Clear(); NextId = 0;
                 if (dataSource == null) return;
                 var list = ListBindingHelper.GetList(dataSource, DataMember) as IList; if (list == null) return;
                 var props = ListBindingHelper.GetListItemProperties(dataSource, DataMember, null);
@@ -282,11 +284,10 @@ namespace DevExpress.XtraTreeList.Nodes
     /// <summary>A node: its values by column, children, check and expand state.</summary>
     public partial class TreeListNode
     {
-        static int nextId;
         internal object[] Values; internal TreeNode View; internal bool CheckedField; bool expanded;
         readonly Dictionary<TreeListColumn, object> extra = new Dictionary<TreeListColumn, object>();
         TreeList tree;
-        internal TreeListNode(TreeList tree, object[] values) { this.tree = tree; Values = values; Id = nextId++; Nodes = new TreeListNodes(tree, this); }
+        internal TreeListNode(TreeList tree, object[] values) { this.tree = tree; Values = values; Id = tree.NextId++; Nodes = new TreeListNodes(tree, this); }
         internal void SetTree(TreeList t) { tree = t; }
         public TreeList TreeList => tree;
         public TreeListNodes Nodes { get; }
