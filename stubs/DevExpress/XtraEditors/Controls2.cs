@@ -27,7 +27,7 @@ namespace DevExpress.XtraEditors
         public FormIconOptions IconOptions { get; } = new FormIconOptions();
         public DefaultBoolean ShowMdiChildCaptionInParentTitle { get; set; }
         public bool AllowFormSkin { get; set; } = true;
-        public bool AllowFormGlass { get; set; }
+        public DefaultBoolean AllowFormGlass { get; set; }
         public FormBorderEffect FormBorderEffect { get; set; }
         public DefaultBoolean AllowMdiBar { get; set; }
         public bool IsMdiChildOf(Form f) => MdiParent == f;
@@ -505,9 +505,14 @@ namespace DevExpress.XtraEditors
         }
     }
 
-    public partial class SearchControl : TextEdit
+    /// <summary>A search box: a button editor whose clear button empties it.</summary>
+    public partial class SearchControl : ButtonEdit
     {
+        protected override ButtonPredefines? DefaultButtonKind => null;
+        protected override Repository.RepositoryItem CreateRepositoryItem() => new Repository.RepositoryItemSearchControl();
+        public new Repository.RepositoryItemSearchControl Properties => (Repository.RepositoryItemSearchControl)base.Properties;
         public Control Client { get; set; }
+        protected override void OnButtonClick(EditorButton b) { if (b is Repository.ClearButton) EditValue = null; base.OnButtonClick(b); }
     }
 }
 

@@ -413,7 +413,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void MakeRowVisible(int rowHandle, bool invalidate) => MakeRowVisible(rowHandle);
         public void MakeColumnVisible(GridColumn column) { }
         public void ShowFindPanel() { OptionsFind.AlwaysVisible = true; }
-        public bool IsFindPanelVisible => OptionsFind.AlwaysVisible;
+        public bool IsFindPanelVisible => OptionsFind.AlwaysVisible || FindFilterText != "";
         public void CancelSelection() => ClearSelection();
         /// <summary>Adds a new unbound column (hidden until the caller shows it).</summary>
         public GridColumn AddUnboundColumn()
@@ -443,6 +443,16 @@ namespace DevExpress.XtraGrid.Views.Grid
         public int RowHeight { get; set; }
     }
     public delegate void CalcRowHeightEventHandler(object sender, CalcRowHeightEventArgs e);
+}
+
+namespace DevExpress.XtraGrid.Views.Tile
+{
+    /// <summary>A tile view: shown as rows like a grid view (tiles are not drawn here).</summary>
+    public partial class TileView : Base.ColumnView
+    {
+        public TileView() { }
+        public TileView(GridControl grid) { GridControl = grid; }
+    }
 }
 
 namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
