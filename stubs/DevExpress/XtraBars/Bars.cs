@@ -17,7 +17,6 @@ namespace DevExpress.XtraBars
     public enum BarDockStyle { None, Left, Top, Right, Bottom, Standalone }
     [Flags] public enum BarCanDockStyle { None = 0, Floating = 1, Left = 2, Top = 4, Right = 8, Bottom = 16, Standalone = 32, All = 63 }
     public enum BarItemVisibility { Always, Never, OnlyInCustomizing, OnlyInRuntime, OnlyInMenus }
-    public enum CloseSubMenuOnClickMode { Default, True, False }
     public enum BarItemPaintStyle { Standard, Caption, CaptionInMenu, CaptionGlyph }
     public enum BarItemLinkAlignment { Default, Left, Right, Near = Left, Far = Right }
     public enum BarButtonStyle { Default, Check, DropDown, CheckDropDown }
@@ -82,6 +81,7 @@ namespace DevExpress.XtraBars
         public object Tag { get; set; }
         public string Hint { get => hint; set { hint = value; UpdateViews(); } }
         public string Description { get; set; }
+        public string ShortcutKeyDisplayString { get; set; }
         public BarItemImageOptions ImageOptions { get; } = new BarItemImageOptions();
         public Image Glyph { get => ImageOptions.Image; set => ImageOptions.Image = value; }
         public Image LargeGlyph { get => ImageOptions.LargeImage; set => ImageOptions.LargeImage = value; }
@@ -200,7 +200,7 @@ namespace DevExpress.XtraBars
         public bool BindableChecked { get => Checked; set => Checked = value; }
         public BarCheckStyles CheckStyle { get; set; }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
-        public CloseSubMenuOnClickMode CloseSubMenuOnClickMode { get; set; }
+        public DefaultBoolean CloseSubMenuOnClickMode { get; set; }
         public event ItemClickEventHandler CheckedChanged;
         internal override void OnClick(BarItemLink link)
         {
@@ -240,6 +240,7 @@ namespace DevExpress.XtraBars
             set { if (Equals(editValue, value)) return; editValue = value; foreach (var h in Views.OfType<ToolStripControlHost>()) if (h.Control is BaseEdit be && !Equals(be.EditValue, value)) be.EditValue = value; EditValueChanged?.Invoke(this, EventArgs.Empty); }
         }
         public int EditWidth { get; set; } = 100;
+        public Size Size { get => new Size(EditWidth, EditHeight); set { EditWidth = value.Width; EditHeight = value.Height; } }
         public int EditHeight { get; set; }
         public bool CanOpenEdit { get; set; } = true;
         public event EventHandler EditValueChanged;
@@ -374,6 +375,13 @@ namespace DevExpress.XtraBars
         public void ShowEditor() => ActiveEditor?.Focus();
     }
 
+    /// <summary>A link of a sub-menu item; OpenMenu drops its menu down.</summary>
+    public partial class BarSubItemLink : BarItemLink
+    {
+        internal BarSubItemLink(BarItem item, BarItemLinkCollection owner) : base(item, owner) { }
+        public void OpenMenu() { foreach (var v in Item.Views.OfType<ToolStripDropDownItem>()) if (v.Tag == this && v.Owner != null && v.Owner.Visible) { v.ShowDropDown(); return; } }
+    }
+
     public partial class BarItemLinkCollection : IEnumerable
     {
         readonly List<BarItemLink> links = new List<BarItemLink>();
@@ -391,7 +399,7 @@ namespace DevExpress.XtraBars
         public void AddRange(BarItem[] items) { foreach (var i in items) Add(i); }
         public BarItemLink Insert(int index, BarItem item)
         {
-            var l = new BarItemLink(item, this);
+            var l = item is BarCustomContainerItem ? new BarSubItemLink(item, this) : new BarItemLink(item, this);
             links.Insert(index, l);
             if (!item.Links.links.Contains(l)) item.Links.links.Add(l);
             var m = OwnerBar?.Manager ?? OwnerItem?.Manager ?? OwnerPopup?.Manager;
@@ -570,7 +578,7 @@ namespace DevExpress.XtraBars
     }
 
     /// <summary>Bars, menus and items of a form. Bars are built when initialisation ends (EndInit/ForceInitialize) and rebuilt when their links change.</summary>
-    public partial class BarManager : Component, ISupportInitialize
+    public partial class BarManager : Component, ISupportInitialize, Utils.Menu.IDXMenuManager
     {
         Control form; int init; bool built; Bar mainMenu, statusBar;
         public BarManager() { Bars = new Bars { Manager = this }; Items = new BarManagerItemsCollection { Manager = this }; }
@@ -751,6 +759,12 @@ namespace DevExpress.XtraBars.Ribbon.Gallery
     {
         public bool AllowHoverImages { get; set; }
         public int ColumnCount { get; set; }
+        public int RowCount { get; set; }
         public bool ShowItemText { get; set; }
+        public bool FixedHoverImageSize { get; set; }
+        public System.Drawing.Size ImageSize { get; set; }
+        public Utils.Locations ItemImageLocation { get; set; }
+        public GalleryAppearances Appearance { get; } = new GalleryAppearances();
     }
+    public partial class GalleryAppearances { public XtraBars.BarItemAppearances ItemCaptionAppearance { get; } = new XtraBars.BarItemAppearances(); }
 }

@@ -64,7 +64,7 @@ namespace DevExpress.XtraEditors
         public ToolTipIconType ToolTipIconType { get; set; }
         public SuperToolTip SuperTip { get; set; }
         public ToolTipController ToolTipController { get; set; }
-        public XtraBars.BarManager MenuManager { get; set; }
+        public Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public BorderStyles BorderStyle { get => Properties.BorderStyle; set => Properties.BorderStyle = value; }
         public new bool Focused => ContainsFocus;
@@ -699,6 +699,7 @@ namespace DevExpress.XtraEditors
         public int Position { get { try { return Convert.ToInt32(EditValue); } catch { return 0; } } set => EditValue = Math.Max(Properties.Minimum, Math.Min(Properties.Maximum, value)); }
         public event EventHandler PositionChanged;
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); PositionChanged?.Invoke(this, EventArgs.Empty); }
+        public bool ShowProgressInTaskBar { get; set; }
         public void PerformStep() => Position += Properties.Step;
         public void Increment(int value) => Position += value;
         public void Decrement(int value) => Position -= value;
