@@ -134,7 +134,7 @@ Partial Public Class __Core
 
                 End Sub
 
-                Public Overrides Function WinPantallaMaestro(Optional FormPadre As Form = Nothing, Optional Filtro As String = "") As Form
+                Public Overrides Function WinPantallaMaestro(Optional FormPadre As System.Windows.Forms.Form = Nothing, Optional Filtro As String = "") As System.Windows.Forms.Form
                     Dim F As FMaestro
                     F = MyBase.WinForm_Maestro(FormPadre, Filtro, False)
                     ' Buttons are added only when the form is first created, so reopening an
@@ -217,7 +217,7 @@ Partial Public Class __Core
 
                 End Sub
 
-                Public Overrides Function WinPantallaMaestro(Optional FormPadre As Form = Nothing, Optional Filtro As String = "") As Form
+                Public Overrides Function WinPantallaMaestro(Optional FormPadre As System.Windows.Forms.Form = Nothing, Optional Filtro As String = "") As System.Windows.Forms.Form
                     Dim F As FMaestro
                     F = MyBase.WinForm_Maestro(FormPadre, Filtro, False)
                     ' Buttons are added only on first creation, as in the tariff screen.
@@ -487,7 +487,7 @@ Partial Public Class __Core
                     MyBase.New(core_.Conexion, "MatVParametros", __Maestro.Crear_DD("MV_TarifasParametros", "PA", "", "Parametro", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 15), "Parámetros de precios de sacrificio", 300, __Conexion.BasesDeDatos.Empresa)
                     _core = core_
                 End Sub
-                Public Overrides Function WinPantallaMaestro(Optional FormPadre As Form = Nothing, Optional Filtro As String = "") As Form
+                Public Overrides Function WinPantallaMaestro(Optional FormPadre As System.Windows.Forms.Form = Nothing, Optional Filtro As String = "") As System.Windows.Forms.Form
                     Dim F As FMaestro
                     F = MyBase.WinForm_Maestro(FormPadre, Filtro, False)
                     ' Buttons are added only on first creation, as in the tariff screen.

@@ -558,7 +558,7 @@ Partial Public Class __Core
       Public Function SeleccionarContratoVigente(codTercero As String, esCompra As Boolean) As Integer
         Dim dtVigentes As DataTable = Nothing
         If HayContratosVigentes(codTercero, esCompra, dtVigentes) Then
-          Dim f As New FGridLista(FGridLista.Accion.Seleccionar, dtVigentes, "SelContrato", "Defecto", "Seleccione contrato", False, "", "", "")
+          Dim f As New FGridLista(FGridLista.Accion.Seleccion, dtVigentes, "SelContrato", "Defecto", "Seleccione contrato", False, "", "", "")
           If f.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             ' OK with no row selected is treated as "no contract".
             If f.z_DR_Actual Is Nothing Then Return 0

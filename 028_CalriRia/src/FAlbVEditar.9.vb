@@ -157,7 +157,7 @@ Partial Public Class FAlbVEditar
             If LCodPedidoOri.Text <> "" Then
                 SW.Util.DarMensaje("Abriendo pedido original")
                 Dim codigo As String = LCodPedidoOri.Text
-                Dim padre As Form = Me.ParentForm
+                Dim padre As System.Windows.Forms.Form = Me.ParentForm
                 _core.Empresa.Docs.AlbV.WinPantallaEditarAlbV(codigo, padre)
             End If
         Catch ex As Exception

@@ -20,7 +20,7 @@ Public Class FrmFormularioTab
 
             ' Closing each child removes its tab, and PageRemoved may close this window once none
             ' remain, before the Close below runs.
-            For Each f As Form In Me.MdiChildren
+            For Each f As System.Windows.Forms.Form In Me.MdiChildren
                 f.Close()
             Next
 
@@ -35,7 +35,7 @@ Public Class FrmFormularioTab
 
     Private Sub B1_Click(sender As Object, e As EventArgs) Handles B1.Click
         Try
-            Dim fm As New Form
+            Dim fm As New System.Windows.Forms.Form
             ' Setting MdiParent makes the new form open as a tab.
             fm.MdiParent = Me
             fm.Show()

@@ -41,7 +41,7 @@ Public Class XF_Lienzo
         End Sub
 
         'TEXTO
-        Public Sub New(ByVal texto_ As String, ByVal X_ As Single, ByVal Y_ As Single, ByVal fuente_ As Font, ByVal brocha_ As Brush, ByVal toolTip_ As String)
+        Public Sub New(ByVal texto_ As String, ByVal X_ As Single, ByVal Y_ As Single, ByVal fuente_ As Font, ByVal brocha_ As Brush, Optional ByVal toolTip_ As String = "")
             texto = texto_
             X = X_
             Y = Y_

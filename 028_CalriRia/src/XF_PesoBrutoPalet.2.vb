@@ -157,7 +157,7 @@ Partial Public Class XF_PesoBrutoPalet
 
         End Select
 
-        Dim LbNumCajas As Control
+        Dim LbNumCajas As System.Windows.Forms.Control
         ' The box-count label is passed to the box tare control only for PL records or new
         ' pallets; otherwise it gets Nothing.
         If _esUnRegistroPL Or _accion = Acciones.NuevoPalet Then

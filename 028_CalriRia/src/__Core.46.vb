@@ -92,7 +92,7 @@ Partial Public Class __Core
                         ds = New System.Data.DataSet
                         ds.Tables.Add(dt)
                     End If
-                    Dim fGrid As New FGridLista(FGridLista.Accion.Seleccionar, ds, ds.Tables(0).TableName,
+                    Dim fGrid As New FGridLista(FGridLista.Accion.Seleccion, ds, ds.Tables(0).TableName,
                                                                                    "SelSustutituvo", "Evdebex", "Seleccione sustitutivo")
                     If fGrid.ShowDialog = Windows.Forms.DialogResult.OK Then
                         Dim dr = fGrid.z_DR_Actual

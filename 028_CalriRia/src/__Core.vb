@@ -388,7 +388,7 @@ Partial Public Class __Core
         End Get
     End Property
 
-    Public Function WinPantallaBuscador(formPadre As Form) As Boolean
+    Public Function WinPantallaBuscador(formPadre As System.Windows.Forms.Form) As Boolean
         Try
 
             Dim otroForm As New FrmBuscador(Me)

@@ -311,7 +311,7 @@ Partial Public Class __Core
                         ElseIf dt.Rows.Count = 1 OrElse Not preguntarLineaSiHayVarias Then
                             dr = dt.Rows(0)
                         Else
-                            Dim f As New FGridLista(FGridLista.Accion.Lista, dt, "Seleccionar línea", "Evdebex", "Seleccione línea")
+                            Dim f As New FGridLista(FGridLista.Accion.Listado, dt, "Seleccionar línea", "Evdebex", "Seleccione línea")
                             If f.ShowDialog = DialogResult.Cancel Then
                                 dr = Nothing
                                 ' Cancelling the choice returns minus the number of matching

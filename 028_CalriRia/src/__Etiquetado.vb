@@ -326,7 +326,7 @@ Partial Public Class __Core
                         Dim Cond As String = Me.DimeCondicionTipo(Tipo, False)
                         If Cond <> "" Then SQL &= " WHERE " & Cond
                         SQL &= " ORDER BY COD_ETIQUETA"
-                        Dim FG As New FGridLista(FGridLista.Accion.Seleccionar, _core.dbE, SQL, "SelEtiqueta", "Defecto", "Seleccione etiqueta")
+                        Dim FG As New FGridLista(FGridLista.Accion.Seleccion, _core.dbE, SQL, "SelEtiqueta", "Defecto", "Seleccione etiqueta")
                         If FG.ShowDialog = DialogResult.OK Then
                             CodigoEti = FG.z_DR_Actual(0).ToString
                             ' The chosen code is then loaded through the same path as a code

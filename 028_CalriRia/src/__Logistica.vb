@@ -998,7 +998,7 @@ Public Class __Logistica
             Else
                 vistipo = "Pers"
             End If
-            Dim ff As New DorraLor.FGridLista(DorraLor.FGridLista.Accion.EligeRegExistente, _core.dbE, sqlCodigo, vistadef, vistipo, "Seleccione artículo", False, "", "", "")
+            Dim ff As New DorraLor.FGridLista(DorraLor.FGridLista.Accion.Seleccion, _core.dbE, sqlCodigo, vistadef, vistipo, "Seleccione artículo", False, "", "", "")
             If ff.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If Not ff.z_DR_Actual Is Nothing Then
                     ' The first column of the chosen row is taken as the article code, so a custom

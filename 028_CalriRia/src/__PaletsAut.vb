@@ -141,7 +141,7 @@ Partial Public Class __Core
                     Dim sql As String = "SELECT DISTINCT LineaProduccion FROM P_PaletsAut WHERE OrdenProd=" & op.SQL_EntreComillas("'")
                     If lineaExcluida <> "" Then sql &= " AND LineaProduccion<>" & lineaExcluida.SQL_EntreComillas("'")
                     sql &= " ORDER BY LineaProduccion"
-                    Dim fSelLinea As New DorraLor.FGridLista(DorraLor.FGridLista.Accion.Seleccionar, _core.dbE, sql, "PA_SelLinea", "Evdebex",
+                    Dim fSelLinea As New DorraLor.FGridLista(DorraLor.FGridLista.Accion.Seleccion, _core.dbE, sql, "PA_SelLinea", "Evdebex",
                                                           "Seleccione línea", False, "", "", "")
                     If fSelLinea.ShowDialog = DialogResult.OK Then
                         If fSelLinea.z_DR_Actual IsNot Nothing Then
