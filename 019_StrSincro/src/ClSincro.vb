@@ -8,7 +8,7 @@ Public Class ClSincro
     Private FInfoSinc As Boolean
     Private sArchivoLog As String
 
-    Public Shared Function ComprobarEstructura(ByRef DB As AppDatabase, Optional ListaLog As ListBox = Nothing) As Boolean
+    Public Shared Function ComprobarEstructura(ByRef DB As SW.__DB, Optional ListaLog As ListBox = Nothing) As Boolean
         Try
             If DB Is Nothing Then
                 Dim Msg As String = "*** StrSincro:ComprobarEstructura: Conexión a la base de datos no definida"
@@ -16,9 +16,9 @@ Public Class ClSincro
             Else
                 Dim Estructura As New __Estructura
                 Dim DBName As String = DB.Info.Database
-                Dim TC As DbConnection.TiposConexion = DB.TipoConexion
+                Dim TC As SL.__DB.TiposConexion = DB.TipoConexion
                 Dim Esquema As String = ""
-                If Esquema = "" AndAlso TC = DbConnection.TiposConexion.SqlServer Then Esquema = "dbo"
+                If Esquema = "" AndAlso TC = SL.__DB.TiposConexion.SqlServer Then Esquema = "dbo"
 
                 With (Estructura.IncrementarTablas(DBName, Esquema, "ZS_SINCRO_CAB", "CODIGO", "", Nothing, ""))
                     .IncrementarCampos(TC, "CODIGO", "VARCHAR", 12, 0, 0, True, "", True, False, False, "", "", "")
@@ -167,7 +167,7 @@ Public Class ClSincro
             Util.MostrarError(ex, "")
         End Try
     End Function
-    Public Shared Function LeerConfiguracion(ByRef StrBase As AppDatabase, Optional ByRef Archivo As String = "") As Boolean
+    Public Shared Function LeerConfiguracion(ByRef StrBase As SW.__DB, Optional ByRef Archivo As String = "") As Boolean
         Dim Linea As String, PosIgual As Integer, Comando As String
         If Archivo = "" Then Archivo = Application.StartupPath & "\StrSincro.Cfg"
         CadenaConexion = "" : TipoConexion = 0
@@ -202,13 +202,13 @@ Public Class ClSincro
                 End If
             Loop While Not Linea Is Nothing
             Rd.Close()
-            StrBase = New AppDatabase(DbConnection.__DimeTipoConexion(TipoConexion), CadenaConexion, NombreConexion, Nothing, "", "", 45, "")
+            StrBase = New SW.__DB(SL.__DB.__DimeTipoConexion(TipoConexion), CadenaConexion, NombreConexion, Nothing, "", "", 45, "")
             If StrBase.Conectar Then Return True Else Exit Function
         Else
             Exit Function
         End If
     End Function
-    Public Function EjecutarPlantilla(ByRef BBDD_Definicion As AppDatabase, ByRef BBDD_Origen As AppDatabase, Plantilla As String, Condicion As String, Optional VarMensaje As String = "", Optional ByRef RespMensaje As String = "") As Boolean
+    Public Function EjecutarPlantilla(ByRef BBDD_Definicion As SW.__DB, ByRef BBDD_Origen As SW.__DB, Plantilla As String, Condicion As String, Optional VarMensaje As String = "", Optional ByRef RespMensaje As String = "") As Boolean
         Try
             If BBDD_Definicion Is Nothing Then LeerConfiguracion(BBDD_Definicion)
             If BBDD_Definicion.Conectar Then
@@ -281,14 +281,14 @@ Public Class ClSincro
                     Dim AbrirCnxOri As Boolean = False
                     If BBDD_Origen Is Nothing Then AbrirCnxOri = True Else If BBDD_Origen.Conectar Then Else AbrirCnxOri = True
                     If AbrirCnxOri Then
-                        BBDD_Origen = New AppDatabase(DbConnection.__DimeTipoConexion(ConexTipo), ConexCadena, "", Nothing, "", "", 45, "")
+                        BBDD_Origen = New SW.__DB(SL.__DB.__DimeTipoConexion(ConexTipo), ConexCadena, "", Nothing, "", "", 45, "")
                         If BBDD_Origen.Conectar Then
                         Else
                             Throw New Exception("ERROR CONECTANDO: " & ConexCadena)
                         End If
                     End If
                 End If
-                Dim BBDD_Destino As AppDatabase
+                Dim BBDD_Destino As SW.__DB
                 '------------------------------------------------------------------
                 '---------- CONECTAR CON LA BBDD DESTINO ---------------
                 '------------------------------------------------------------------
@@ -304,7 +304,7 @@ Public Class ClSincro
                             Throw New Exception("NO SE HA SELECCIONADO CONEXION DESTINO")
                         End If
                     End If
-                    BBDD_Destino = New AppDatabase(DbConnection.__DimeTipoConexion(DestTipo), DestCadena, "", Nothing, "", "", 45, "")
+                    BBDD_Destino = New SW.__DB(SL.__DB.__DimeTipoConexion(DestTipo), DestCadena, "", Nothing, "", "", 45, "")
                     If BBDD_Destino.Conectar Then
                         DarInformacionProceso("Conectado a destino", "CL")
                     Else
@@ -361,7 +361,7 @@ Public Class ClSincro
             Throw New Exception(Msg, ex)
         End Try
     End Function
-    Private Function DimeExpresionMail(BBDD_Origen As AppDatabase, Texto As String, Condicion As String, Optional SeparadorLineas As String = ",") As String
+    Private Function DimeExpresionMail(BBDD_Origen As SW.__DB, Texto As String, Condicion As String, Optional SeparadorLineas As String = ",") As String
         Dim Campo As String, Resultado As String, ExpresionSql As String
         Dim DT As DataTable
         If Texto <> "" Then
@@ -396,7 +396,7 @@ Public Class ClSincro
     '------------------------------------------------------------------------------------------------------
     '----------  SENTENCIA A EJECUTAR EN ORIGEN AL FINALIZAR -----------------
     '------------------------------------------------------------------------------------------------------
-    Private Function EjecutarSentencias(ByRef db As AppDatabase, Condicion As String, Sql1 As String, Sql2 As String, Sql3 As String) As Boolean
+    Private Function EjecutarSentencias(ByRef db As SW.__DB, Condicion As String, Sql1 As String, Sql2 As String, Sql3 As String) As Boolean
         Sql1 = Sql1.Replace("<<CONDI>>", Condicion)
         Sql1 = Sql1.Replace("@@C@@", Condicion)
         Sql1 = Sql1.Replace("<<WCONDI>>", " WHERE " & Condicion)
@@ -438,7 +438,7 @@ Public Class ClSincro
     '------------------------------------------------------------------------------------------------------
     '----------  EJECUTAR SECCIONES DE SQL -----------------
     '------------------------------------------------------------------------------------------------------
-    Private Function EjecutarSecciones(ByRef db_Evdebex As AppDatabase, ByRef BBDD_Origen As AppDatabase, ByRef BBDD_Destino As AppDatabase, Plantilla As String, Condicion As String, ComprobarExiste As Boolean, ComprobarSoloSiFalla As Boolean, AccionSiExiste As String, RecortarTexto As Boolean) As Boolean
+    Private Function EjecutarSecciones(ByRef db_Evdebex As SW.__DB, ByRef BBDD_Origen As SW.__DB, ByRef BBDD_Destino As SW.__DB, Plantilla As String, Condicion As String, ComprobarExiste As Boolean, ComprobarSoloSiFalla As Boolean, AccionSiExiste As String, RecortarTexto As Boolean) As Boolean
         Dim Falla As Boolean = False
 
         Dim SqlEvdebex As String = "SELECT SECCION FROM ZS_SINCRO_SECC"
@@ -465,7 +465,7 @@ Public Class ClSincro
         End If
 
     End Function
-    Private Function EjecutarSeccion(ByRef db_evdebex As AppDatabase, ByRef db_Ori As AppDatabase, ByRef db_des As AppDatabase, Plantilla As String, Seccion As Integer, Condicion As String, ComprobarExiste As Boolean, ComprobarSoloSiFalla As Boolean, AccionSiExiste As String, RecortarTexto As Boolean) As Boolean
+    Private Function EjecutarSeccion(ByRef db_evdebex As SW.__DB, ByRef db_Ori As SW.__DB, ByRef db_des As SW.__DB, Plantilla As String, Seccion As Integer, Condicion As String, ComprobarExiste As Boolean, ComprobarSoloSiFalla As Boolean, AccionSiExiste As String, RecortarTexto As Boolean) As Boolean
         Try
             Dim SqlDefinicion As String = "SELECT CAMPOS1,CAMPOS2,CAMPOS3,TABLAS"
             SqlDefinicion &= ",RELACION,CONDICION,AGRUPACION,ORDENACION,TIPO_DATOS"
@@ -494,7 +494,7 @@ Public Class ClSincro
                     SqlOrigen = SqlOrigen.Replace("@@C@@", Condicion)
                     SqlOrigen = SqlOrigen.Replace(vbCrLf, vbLf)
                     SqlOrigen = SqlOrigen.Replace(vbLf, " ")
-                    Tablas = DbConnection.SqlBuilder.__Select_DimeTablas(SqlOrigen, sCampos, "")
+                    Tablas = SL.__DB.__SQL.__Select_DimeTablas(SqlOrigen, sCampos, "")
                 Else
                     SqlOrigen = "SELECT " & sCampos
                     SqlOrigen &= " FROM " & Tablas
@@ -613,7 +613,7 @@ Public Class ClSincro
     '------------------------------------------------------------------------------------------------------
     '----------  FORMAR LA CONDICION PARA LOCALIZAR EL REGISTRO ORIGEN -----------------
     '------------------------------------------------------------------------------------------------------
-    Private Function CondicionClave(db As DbConnection, tabla As String, camposClave As String, DR As DataRow) As String
+    Private Function CondicionClave(db As SL.__DB, tabla As String, camposClave As String, DR As DataRow) As String
         Dim r As String = ""
         If camposClave <> "" Then
             Dim T() As String = camposClave.Split(",")
@@ -630,7 +630,7 @@ Public Class ClSincro
     '----------  PROCESAR UNA LINEA POSIBLEMENTE VA A NUMERODECAMPOS INSERTADOS Y REEMPLAZADOS
     '------------------------------------------------------------------------------------------------------
 
-    Private Function VerLinea(ByRef db_evdebex As AppDatabase, ByRef db_ori As AppDatabase, ByRef db_des As AppDatabase, plantilla As String, seccion As Integer, condicion As String, comprobarExiste As Boolean, comprobarSoloSiFalla As Boolean, accionSiExiste As String, recortarTexto As Boolean, ByRef origenCamposClave As String, tablaOrigen As String, tablaDestino As String, DT As DataTable, DR As DataRow, sqlCompr() As String, msgCompr() As String, tipoTransaccion As String, ByRef ultimaAccion As String, ByRef contOk As Long, ByRef contFallo As Long, subSeccion As Integer, subSeccionCondi As String, tipoSubSeccion As String, destinoCamposClave As String, esLaPrimera As Boolean, esLaUltima As Boolean, ByRef contInsertado As Long, ByRef contReemplazado As Long, ByRef contIgnorado As Long, accInsertado As String, accReemplazado As String, accIgnorado As String) As Boolean
+    Private Function VerLinea(ByRef db_evdebex As SW.__DB, ByRef db_ori As SW.__DB, ByRef db_des As SW.__DB, plantilla As String, seccion As Integer, condicion As String, comprobarExiste As Boolean, comprobarSoloSiFalla As Boolean, accionSiExiste As String, recortarTexto As Boolean, ByRef origenCamposClave As String, tablaOrigen As String, tablaDestino As String, DT As DataTable, DR As DataRow, sqlCompr() As String, msgCompr() As String, tipoTransaccion As String, ByRef ultimaAccion As String, ByRef contOk As Long, ByRef contFallo As Long, subSeccion As Integer, subSeccionCondi As String, tipoSubSeccion As String, destinoCamposClave As String, esLaPrimera As Boolean, esLaUltima As Boolean, ByRef contInsertado As Long, ByRef contReemplazado As Long, ByRef contIgnorado As Long, accInsertado As String, accReemplazado As String, accIgnorado As String) As Boolean
         Try
             If ComprobarSqlPrevias(db_des, sqlCompr, msgCompr, DR) Then
                 If tipoTransaccion = "L" Then db_des.Transaccion("B")
@@ -659,17 +659,17 @@ Public Class ClSincro
             Throw New Exception("Error ejecutando función VerLinea en la sección " & seccion.ToString, ex)
         End Try
     End Function
-    Private Function ComprobarSqlPrevias(BBDD_Destino As DbConnection, SqlCompr() As String, MsgCompr() As String, DR As DataRow) As Boolean
+    Private Function ComprobarSqlPrevias(BBDD_Destino As SL.__DB, SqlCompr() As String, MsgCompr() As String, DR As DataRow) As Boolean
         Try
             Dim Sql As String, Resp As String, NCampo As Integer
             Dim Falla As Boolean = False
-            Dim db As DbConnection = Nothing
+            Dim db As SL.__DB = Nothing
             For N As Integer = 1 To 6
                 Resp = ""
                 If SqlCompr(N) <> "" Then
                     If db Is Nothing Then
                         With BBDD_Destino
-                            db = New DbConnection(.TipoConexion, .CnxCadena, "", Nothing, "", "", 45, "")
+                            db = New SL.__DB(.TipoConexion, .CnxCadena, "", Nothing, "", "", 45, "")
                             If db.Conectar Then Else Falla = True : Exit For
                         End With
                     End If
@@ -758,7 +758,7 @@ Public Class ClSincro
     '-------------------------------------------------------------
     '------------ Ejecutar acciones de línea insert/update
     '-------------------------------------------------------------
-    Private Function EjecutarAccionesLinea(BBDD_Origen As DbConnection, TablaOrigen As String, CondicionClaveOrigen As String, UltimaAccion As String, ByRef ContInsertado As Long, ByRef ContReemplazado As Long, ByRef ContIgnorado As Long, ByRef ContFallo As Long, AccInsertado As String, AccReemplazado As String, AccIgnorado As String) As Boolean
+    Private Function EjecutarAccionesLinea(BBDD_Origen As SL.__DB, TablaOrigen As String, CondicionClaveOrigen As String, UltimaAccion As String, ByRef ContInsertado As Long, ByRef ContReemplazado As Long, ByRef ContIgnorado As Long, ByRef ContFallo As Long, AccInsertado As String, AccReemplazado As String, AccIgnorado As String) As Boolean
         Try
             Dim AccLinea As String = ""
             Select Case UltimaAccion
@@ -784,7 +784,7 @@ Public Class ClSincro
     '------------------------------------------------------------------------------------------------------
     '----------  EJECUTAR REGISTROS POR SECCION -----------------
     '------------------------------------------------------------------------------------------------------
-    Private Function EjecutarLinea(ByRef db_evdebex As AppDatabase, ByRef db_ori As AppDatabase, ByRef db_des As AppDatabase, plantilla As String, seccion As Integer, ByRef DTOrigen As DataTable, DR As DataRow, subSeccion As Integer, condicionSubSeccion As String, tablaDestino As String, comprobarExiste As Boolean, comprobarSoloSiFalla As Boolean, destinoCamposClave As String, accionSiExiste As String, recortarTexto As Boolean, tipoSubseccion As String, esLaPrimera As Boolean, esLaUltima As Boolean) As String
+    Private Function EjecutarLinea(ByRef db_evdebex As SW.__DB, ByRef db_ori As SW.__DB, ByRef db_des As SW.__DB, plantilla As String, seccion As Integer, ByRef DTOrigen As DataTable, DR As DataRow, subSeccion As Integer, condicionSubSeccion As String, tablaDestino As String, comprobarExiste As Boolean, comprobarSoloSiFalla As Boolean, destinoCamposClave As String, accionSiExiste As String, recortarTexto As Boolean, tipoSubseccion As String, esLaPrimera As Boolean, esLaUltima As Boolean) As String
         Dim SqlDestino As String = ""
         Try
             SqlDestino = "INSERT INTO " & tablaDestino & " () VALUES ()"
@@ -865,12 +865,12 @@ Public Class ClSincro
                                 End If
                             Case "T" 'Texto SQL es # o #,
                                 DatoValor = CampoOrigen
-                                Datos.ReemplazarCamposEntreTexto(DatoValor, DR, DbConnection.TiposConexion.SqlServer, "##", "##", False)
+                                Datos.ReemplazarCamposEntreTexto(DatoValor, DR, SL.__DB.TiposConexion.SqlServer, "##", "##", False)
                                 NuevoCampo(db_des, tablaDestino, SqlDestino, CampoDestino, DatoValor, EsNumerico, EsFecha, Formato, FmtPositivo, FmtNegativo, OmitirCero, Campo_Destino, Valores_Destino, NCamposInsertados, recortarTexto)
                                 HayAlgo = True
                             Case "S", "D" 'Texto SQL es # o #,
                                 DatoValor = CampoOrigen
-                                Datos.ReemplazarCamposEntreTexto(DatoValor, DR, DbConnection.TiposConexion.SqlServer, "##", "##", False)
+                                Datos.ReemplazarCamposEntreTexto(DatoValor, DR, SL.__DB.TiposConexion.SqlServer, "##", "##", False)
                                 If DatoTipo = "D" Then
                                     DatoValor = db_des.DimeValorCampo(DatoValor)
                                 Else
@@ -945,23 +945,23 @@ Public Class ClSincro
     '------------------------------------------------------------------------------------------------------
     '----------  EJECUTAR SUBSECCION -----------------
     '------------------------------------------------------------------------------------------------------
-    Private Function EjecutarSubseccion(BBDD_Definicion As AppDatabase, BBDD_Origen As AppDatabase, BBDD_Destino As AppDatabase, Plantilla As String, Seccion As Integer, SubSeccion As Integer, CondicionSubSeccion As String, DR As DataRow, ComprobarExiste As Boolean, ComprobarSoloSiFalla As Boolean, AccionSiExiste As String, RecortarTexto As Boolean) As Boolean
+    Private Function EjecutarSubseccion(BBDD_Definicion As SW.__DB, BBDD_Origen As SW.__DB, BBDD_Destino As SW.__DB, Plantilla As String, Seccion As Integer, SubSeccion As Integer, CondicionSubSeccion As String, DR As DataRow, ComprobarExiste As Boolean, ComprobarSoloSiFalla As Boolean, AccionSiExiste As String, RecortarTexto As Boolean) As Boolean
         If SubSeccion = 0 Then Return True
-        If Datos.ReemplazarCamposEntreTexto(CondicionSubSeccion, DR, DbConnection.TiposConexion.SqlServer, "##", "##", False) Then
+        If Datos.ReemplazarCamposEntreTexto(CondicionSubSeccion, DR, SL.__DB.TiposConexion.SqlServer, "##", "##", False) Then
             If EjecutarSeccion(BBDD_Definicion, BBDD_Origen, BBDD_Destino, Plantilla, SubSeccion, CondicionSubSeccion, ComprobarExiste, ComprobarSoloSiFalla, AccionSiExiste, RecortarTexto) Then
                 Return True
             End If
         End If
     End Function
-    Private Function AccionComprobarQueElRegistroExiste(db_des As DbConnection, TablaDestino As String, DestinoCamposClave As String, CondicionDestino As String, AccionSiExiste As String, DestinoCampos() As String, DestinoValores() As String, NCampos As Integer, ByRef RespExiste As Boolean) As String
+    Private Function AccionComprobarQueElRegistroExiste(db_des As SL.__DB, TablaDestino As String, DestinoCamposClave As String, CondicionDestino As String, AccionSiExiste As String, DestinoCampos() As String, DestinoValores() As String, NCampos As Integer, ByRef RespExiste As Boolean) As String
         Dim Existe As Boolean
         Try
             Dim Control As String
             Dim AccionLinea As String = ""
-            Dim db As DbConnection = Nothing
+            Dim db As SL.__DB = Nothing
             If db_des.HayTransaccion Then
                 With db_des
-                    db = New DbConnection(.TipoConexion, .CnxCadena, "", Nothing, "", "", 45, "")
+                    db = New SL.__DB(.TipoConexion, .CnxCadena, "", Nothing, "", "", 45, "")
                     If db.Conectar Then Else Return "F"
                 End With
             Else
@@ -993,7 +993,7 @@ Public Class ClSincro
     '------------------------------------------------------------------------------------------------------
     '----------  CREAR VARIOS CAMPOS PARA EL ZS_REG_DESTINO -----------------
     '------------------------------------------------------------------------------------------------------
-    Private Function NuevoCampo(db_des As DbConnection, TablaDestino As String, ByRef InstruccionSql As String, Campo As String, Valor As String, EsNumerico As Boolean, EsFecha As Boolean, Formato As String, FmtPositivo As String, FmtNegativo As String, OmitirCero As Boolean, ByRef DestinoCampos() As String, ByRef DestinoValores() As String, ByRef NCampos As Integer, RecortarTexto As Boolean) As Boolean
+    Private Function NuevoCampo(db_des As SL.__DB, TablaDestino As String, ByRef InstruccionSql As String, Campo As String, Valor As String, EsNumerico As Boolean, EsFecha As Boolean, Formato As String, FmtPositivo As String, FmtNegativo As String, OmitirCero As Boolean, ByRef DestinoCampos() As String, ByRef DestinoValores() As String, ByRef NCampos As Integer, RecortarTexto As Boolean) As Boolean
         If Campo = "" Then
         Else
             If EsNumerico Then
@@ -1061,9 +1061,9 @@ Public Class ClSincro
             Return True
         End If
     End Function
-    Private Function CumpleCondicion(Condicion As String, DR As DataRow, db As DbConnection) As Boolean
+    Private Function CumpleCondicion(Condicion As String, DR As DataRow, db As SL.__DB) As Boolean
         If Condicion <> "" Then
-            If Datos.ReemplazarCamposEntreTexto(Condicion, DR, DbConnection.TiposConexion.SqlServer, "##", "##", False) Then
+            If Datos.ReemplazarCamposEntreTexto(Condicion, DR, SL.__DB.TiposConexion.SqlServer, "##", "##", False) Then
                 Return Datos.ValidarExpresion(Condicion, db)
             Else
                 Return False
@@ -1073,7 +1073,7 @@ Public Class ClSincro
         End If
     End Function
     '------------------------ REEMPLAZAR REGISTRO ---------------------------------
-    Private Function ReemplazarRegistro(TablaDestino As String, DestinoCampos() As String, DestinoValores() As String, NCampos As Integer, CondicionPrimaria As String, BBDD_Destino As DbConnection) As Boolean
+    Private Function ReemplazarRegistro(TablaDestino As String, DestinoCampos() As String, DestinoValores() As String, NCampos As Integer, CondicionPrimaria As String, BBDD_Destino As SL.__DB) As Boolean
         Dim UpdateSql As String = ""
         Try
             UpdateSql = "UPDATE " & TablaDestino & " SET "

@@ -1,7 +1,7 @@
 Imports SW
 
 Module ModGlobal
-    Public StrDb As AppDatabase        ' Acceso a la BD
+    Public StrDb As SW.__DB        ' Acceso a la BD
     Public NombreConexion As String
     Public CadenaConexion As String
     Public TipoConexion As Integer

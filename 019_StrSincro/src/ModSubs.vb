@@ -61,7 +61,7 @@ Module ModSubs
 
     End Function
 
-    Public Function ExportarPlantilla(ByVal BBDD_Origen As AppDatabase, ByVal BBDD_Destino As AppDatabase, ByVal Plantilla As String, Optional ByVal CodigoFinal As String = "") As Boolean
+    Public Function ExportarPlantilla(ByVal BBDD_Origen As SW.__DB, ByVal BBDD_Destino As SW.__DB, ByVal Plantilla As String, Optional ByVal CodigoFinal As String = "") As Boolean
 
         Try
 

@@ -4,7 +4,7 @@ Imports DorraLor
 
 Public Class __Accion
     Private _accion As String
-    Private _db As AppDatabase
+    Private _db As SW.__DB
     Private _dr_Datos As DataRow
     Private _porDefectoEjecutarShell As Boolean
 
@@ -33,7 +33,7 @@ Public Class __Accion
         ' Sustituir los campos de la tabla (sql) indicada entre dobles almohadillas
 
         If Not _dr_Datos Is Nothing Then
-            Datos.ReemplazarCamposEntreTexto(_accion, _dr_Datos, DbConnection.TiposConexion.SQLServer, "##", "##", False)
+            Datos.ReemplazarCamposEntreTexto(_accion, _dr_Datos, SL.__DB.TiposConexion.SQLServer, "##", "##", False)
         End If
 
         If _accion.Length > 3 AndAlso _accion.Substring(0, 4) = "SQL:" Then
@@ -90,7 +90,7 @@ Public Class __Accion
             ' OPEN:archivo
             ' -----------------------------------------------------------------------------------------------
             _accion = _accion.Substring(5)
-            Dim Abrir As Boolean = Sistema.EjecutarArchivo(_accion, "", "", ProcessWindowStyle.Normal, "open", 0)
+            Dim Abrir As Boolean = SW.Sistema.EjecutarArchivo(_accion, "", "", ProcessWindowStyle.Normal, "open", 0)
             If Abrir = True Then Return 1 Else Return 0
 
         ElseIf _accion.Length > 7 AndAlso _accion.Substring(0, 7) = "SINCRO:" Then
@@ -122,7 +122,7 @@ Public Class __Accion
 
     End Function
 
-    Public Sub New(ByVal accion_ As String, Optional ByVal db_ As AppDatabase = Nothing, Optional ByVal dr_Datos_ As DataRow = Nothing,
+    Public Sub New(ByVal accion_ As String, Optional ByVal db_ As SW.__DB = Nothing, Optional ByVal dr_Datos_ As DataRow = Nothing,
                    Optional ByVal porDefectoEjecutarShell_ As Boolean = False)
 
         _accion = accion_

@@ -82,7 +82,7 @@ Partial Public Class Datos
     Public Shared Function ReemplazarCamposEntreTexto(ByRef texto As String, datos As Object,
                                                       Optional tipoConexion As SL.__DB.TiposConexion = SL.__DB.TiposConexion.SqlServer,
                                                       Optional prefijo As String = "##", Optional sufijo As String = "##",
-                                                      Optional formatoSql As Boolean = False) As String
+                                                      Optional formatoSql As Boolean = False) As Boolean
         If texto Is Nothing Then texto = ""
         Dim dr As DataRow = Nothing
         If TypeOf datos Is DataRow Then
@@ -90,7 +90,7 @@ Partial Public Class Datos
         ElseIf TypeOf datos Is DataTable AndAlso CType(datos, DataTable).Rows.Count > 0 Then
             dr = CType(datos, DataTable).Rows(0)
         End If
-        If dr Is Nothing Then Return texto
+        If dr Is Nothing Then Return True
         For Each col As DataColumn In dr.Table.Columns
             Dim clave As String = prefijo & col.ColumnName & sufijo
             If texto.IndexOf(clave, StringComparison.OrdinalIgnoreCase) < 0 Then Continue For
@@ -107,7 +107,7 @@ Partial Public Class Datos
             End If
             texto = Strings.Replace(texto, clave, s, 1, -1, CompareMethod.Text)
         Next
-        Return texto
+        Return True
     End Function
 
     Private Shared Function ValorSql(v As Object) As String
