@@ -24,13 +24,13 @@ Public Class FInfo
         LTimer.Text = Segundos.ToString
         If Segundos <= 0 Then
             Temporizador.Enabled = False
-            Close()
+            DialogResult = DialogResult.OK   ' ends ShowDialog (Close does not on Mono once the window was shown modeless)
         End If
     End Sub
 
     Private Sub BCerrar_Click(sender As Object, e As EventArgs) Handles BCerrar.Click
         Temporizador.Enabled = False
-        Close()
+        If Modal Then DialogResult = DialogResult.OK Else Hide()
     End Sub
 
 End Class

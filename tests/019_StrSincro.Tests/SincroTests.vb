@@ -157,4 +157,40 @@ Public Class SincroTests
         Assert.Equal("Acción mal definida: XYZ", ex.Message)
     End Sub
 
+    Private Function Ventana() As StrSincro.FMain
+        GetType(StrSincro.ClSincro).Assembly.GetType("StrSincro.ModGlobal").GetField("StrDb").SetValue(Nothing, _ori)
+        Dim f As New StrSincro.FMain
+        f.Show()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub VentanaRecalculaElOrdenDeLosObjetos()
+        Plantilla()
+        _ori.EjecutarSql("UPDATE ZS_SINCRO_OBJ SET ORDEN=ORDEN*7+3")
+        _ori.NuevoRegistro("ZS_SINCRO_OBJ", {"CODIGO", "SECCION", "OBJETO", "ORDEN"}, {"CLI", 1, 3, 4})
+        Using f = Ventana()
+            CType(f.Controls.Find("BRecalcularOrden", True)(0), Button).PerformClick()
+        End Using
+        Assert.Equal("2,3,1", String.Join(",", _ori.DataTable("SELECT ORDEN FROM ZS_SINCRO_OBJ ORDER BY OBJETO").AsEnumerable.Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub VentanaGrabaLaEdicionYEjecutaLaPlantilla()
+        Plantilla()
+        Using f = Ventana()
+            Dim cabecera As DataView = CType(CType(f.Controls.Find("GCabecera", True)(0), DataGridView).DataSource, DataTable).DefaultView
+            Assert.Equal(1, cabecera.Count)
+            cabecera(0)("DUPL_REEMPLAZAR") = 0
+            cabecera(0)("DUPL_IGNORAR") = 1
+            f.Controls.Find("TCondicion", True)(0).Text = "CODIGO<>'C3'"
+            CType(f.Controls.Find("BEjecutar", True)(0), Button).PerformClick()
+            Assert.Equal("Plantilla CLI: ejecutada - Hecho ", CType(f.Controls.Find("ListaLog", True)(0), ListBox).Items(0))
+        End Using
+        Assert.Equal("1", _ori.DimeValorCampo("SELECT COUNT(*) FROM ZS_SINCRO_CAB WHERE DUPL_IGNORAR=1 AND DUPL_REEMPLAZAR=0"))
+        Assert.Equal("Dos viejo", Destino("C2")("NOMBRE"))
+        Assert.Equal("Uno", Destino("C1")("NOMBRE"))
+        Assert.Null(Destino("C3"))
+    End Sub
+
 End Class
