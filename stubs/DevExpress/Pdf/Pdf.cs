@@ -74,7 +74,6 @@ namespace DevExpress.Pdf
         public void LoadDocument(string path) { Load(File.ReadAllBytes(path)); }
         public void LoadDocument(Stream stream) { using (var ms = new MemoryStream()) { stream.CopyTo(ms); Load(ms.ToArray()); } }
         public void LoadDocument(string path, bool detach) => LoadDocument(path);
-        public void CreateEmptyDocument() { var b = new PdfDocumentBuilder(); Load(b.Build()); bytes = null; Document = new PdfDocument(); }
         public void CloseDocument() { bytes = null; Document = null; }
         public void Dispose() => CloseDocument();
 
@@ -213,10 +212,8 @@ namespace DevExpress.XtraPdfViewer
         Pdf.PdfDocumentProcessor doc; int page = 1;
         public PdfViewer() { Controls.Add(text); }
         public PdfZoomMode ZoomMode { get; set; }
-        public float ZoomFactor { get; set; } = 100;
         public int PageCount => doc?.Document?.Pages.Count ?? 0;
         public string DocumentFilePath { get; private set; }
-        public bool IsDocumentOpened => doc != null;
         public int CurrentPageNumber { get => page; set { page = Math.Max(1, Math.Min(PageCount, value)); Show(); } }
         public event EventHandler DocumentChanged;
         public void LoadDocument(string path)

@@ -38,7 +38,6 @@ namespace DevExpress.Utils
         public VertAlignment VAlignment { get => v; set { v = value; Changed?.Invoke(); } }
         public WordWrap WordWrap { get => w; set { w = value; Changed?.Invoke(); } }
         public Trimming Trimming { get; set; }
-        public HKeyPrefix HotkeyPrefix { get; set; }
     }
 
     public partial class AppearanceOptions
@@ -46,7 +45,6 @@ namespace DevExpress.Utils
         public bool UseFont { get; set; }
         public bool UseForeColor { get; set; }
         public bool UseBackColor { get; set; }
-        public bool UseBorderColor { get; set; }
         public bool UseTextOptions { get; set; }
         public bool UseImage { get; set; }
     }
@@ -64,7 +62,6 @@ namespace DevExpress.Utils
         public Color BackColor { get => backColor; set { backColor = value; Options.UseBackColor = !value.IsEmpty; OnChanged(); } }
         public Color BackColor2 { get; set; }
         public Color BorderColor { get; set; }
-        public System.Drawing.Drawing2D.LinearGradientMode GradientMode { get; set; }
         public Image Image { get; set; }
         protected void OnChanged() => Changed?.Invoke(this, EventArgs.Empty);
 
@@ -76,14 +73,6 @@ namespace DevExpress.Utils
             BackColor2 = source.BackColor2; BorderColor = source.BorderColor; Image = source.Image;
             TextOptions.HAlignment = source.TextOptions.HAlignment; TextOptions.VAlignment = source.TextOptions.VAlignment; TextOptions.WordWrap = source.TextOptions.WordWrap;
             OnChanged();
-        }
-        public StringFormat GetStringFormat()
-        {
-            var sf = new StringFormat();
-            sf.Alignment = ToAlign(TextOptions.HAlignment);
-            sf.LineAlignment = TextOptions.VAlignment == VertAlignment.Top ? StringAlignment.Near : TextOptions.VAlignment == VertAlignment.Bottom ? StringAlignment.Far : StringAlignment.Center;
-            if (TextOptions.WordWrap != WordWrap.Wrap) sf.FormatFlags |= StringFormatFlags.NoWrap;
-            return sf;
         }
         internal static StringAlignment ToAlign(HorzAlignment h) => h == HorzAlignment.Center ? StringAlignment.Center : h == HorzAlignment.Far ? StringAlignment.Far : StringAlignment.Near;
 

@@ -21,15 +21,11 @@ namespace DevExpress.Utils
     public partial class ToolTipItemCollection : List<ToolTipItem>
     {
         public ToolTipItem Add(string text) { var i = new ToolTipItem { Text = text }; Add(i); return i; }
-        public ToolTipTitleItem AddTitle(string text) { var i = new ToolTipTitleItem { Text = text }; Add(i); return i; }
-        public void AddSeparator() => Add(new ToolTipSeparatorItem());
     }
 
     public partial class SuperToolTip
     {
         public ToolTipItemCollection Items { get; } = new ToolTipItemCollection();
-        public int MaxWidth { get; set; }
-        public bool AllowHtmlText { get; set; }
         public override string ToString() { var l = new List<string>(); foreach (var i in Items) if (!string.IsNullOrEmpty(i.Text)) l.Add(i.Text); return string.Join(Environment.NewLine, l); }
     }
 
@@ -43,16 +39,12 @@ namespace DevExpress.Utils
         public int InitialDelay { get => tip.InitialDelay; set => tip.InitialDelay = value; }
         public int AutoPopDelay { get => tip.AutoPopDelay; set => tip.AutoPopDelay = value; }
         public bool Rounded { get; set; }
-        public bool ShowBeak { get; set; }
-        public bool AllowHtmlText { get; set; }
         public ToolTipType ToolTipType { get; set; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public void SetToolTip(Control c, string text) => tip.SetToolTip(c, text);
-        public void SetTitle(Control c, string title) { }
         public void SetSuperTip(Control c, SuperToolTip s) => tip.SetToolTip(c, s?.ToString());
         public void ShowHint(string text) => ShowHint(text, Cursor.Position);
         public void ShowHint(string text, Point screenPoint) { var f = Form.ActiveForm; if (f != null) tip.Show(text, f, f.PointToClient(screenPoint), tip.AutoPopDelay > 0 ? tip.AutoPopDelay : 3000); }
-        public void HideHint() { var f = Form.ActiveForm; if (f != null) tip.Hide(f); }
     }
     public enum ToolTipType { Default, Standard, SuperTip, Flyout }
 
@@ -62,10 +54,8 @@ namespace DevExpress.Utils
         public DefaultToolTipController(IContainer container) { container?.Add(this); }
         public ToolTipController DefaultController => ToolTipController.DefaultController;
         public void SetToolTip(Control c, string text) => DefaultController.SetToolTip(c, text);
-        public void SetTitle(Control c, string title) { }
         public void SetSuperTip(Control c, SuperToolTip s) => DefaultController.SetSuperTip(c, s);
         public void SetAllowHtmlText(Control c, DefaultBoolean v) { }
-        public void SetToolTipIconType(Control c, ToolTipIconType t) { }
     }
     public enum ToolTipIconType { None, Application, Asterisk, Error, Exclamation, Hand, Information, Question, Warning, WindLogo }
 
@@ -78,8 +68,6 @@ namespace DevExpress.Utils
         public Size ImageSize { get; set; } = new Size(16, 16);
         public Color TransparentColor { get; set; }
         public ImageCollectionStreamer ImageStream { get; set; }
-        public void AddImage(Image image) => Images.Add(image);
-        public void AddImage(Image image, string key) => Images.Add(image, key);
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -108,22 +96,18 @@ namespace DevExpress.Utils
 
     public partial class OptionsLayoutBase
     {
-        public string LayoutVersion { get; set; }
     }
     public partial class OptionsColumnLayout
     {
         public bool StoreAllOptions { get; set; }
         public bool StoreAppearance { get; set; }
-        public bool AddNewColumns { get; set; } = true;
         public bool RemoveOldColumns { get; set; } = true;
-        public bool StoreLayout { get; set; } = true;
     }
     public partial class OptionsLayoutGrid : OptionsLayoutBase
     {
         public OptionsColumnLayout Columns { get; } = new OptionsColumnLayout();
         public bool StoreAllOptions { get; set; }
         public bool StoreAppearance { get; set; }
-        public bool StoreDataSettings { get; set; } = true;
         public bool StoreVisualOptions { get; set; } = true;
         public bool StoreFormatRules { get; set; }
     }
@@ -135,7 +119,6 @@ namespace DevExpress.Utils
         public Win.PopupToolWindowAnchor AnchorType { get; set; }
         public Win.PopupToolWindowAnimation AnimationType { get; set; }
         public bool CloseOnOuterClick { get; set; }
-        public int HorzIndent { get; set; }
         public int VertIndent { get; set; }
         public Point Location { get; set; }
     }
@@ -197,10 +180,7 @@ namespace DevExpress.Utils
         public WorkspaceManager() { }
         public WorkspaceManager(IContainer container) { container?.Add(this); }
         public Control TargetControl { get; set; }
-        public bool SaveTargetControlSettings { get; set; }
         public Animation.Transition TransitionType { get; set; }
-        public void CaptureWorkspace(string name) { }
-        public void ApplyWorkspace(string name) { }
     }
 }
 
@@ -268,15 +248,11 @@ namespace DevExpress.Skins
     public static partial class SkinManager
     {
         public static void EnableFormSkins() { }
-        public static void EnableMdiFormSkins() { }
-        public static void DisableFormSkins() { }
-        public static bool AllowFormSkins => false;
         public static SkinManagerSkins Default { get; } = new SkinManagerSkins();
     }
     public partial class SkinManagerSkins
     {
         public List<SkinContainer> Skins { get; } = new List<SkinContainer>();
-        public void RegisterAssembly(System.Reflection.Assembly a) { }
     }
     public partial class SkinContainer { public string SkinName { get; set; } }
 }
@@ -302,21 +278,13 @@ namespace DevExpress.LookAndFeel
         public string SkinName { get; set; } = "DevExpress Style";
         public string ActiveSkinName => SkinName;
         public LookAndFeelStyle Style { get; set; } = LookAndFeelStyle.Skin;
-        public LookAndFeelStyle ActiveStyle => Style;
         public bool UseDefaultLookAndFeel { get; set; } = true;
-        public bool UseWindowsXPTheme { get; set; }
         public string ActiveSvgPaletteName { get; set; }
-        public Color SkinMaskColor { get; set; }
-        public Color SkinMaskColor2 { get; set; }
         public event EventHandler StyleChanged;
         public void SetSkinStyle(string skinName) { SkinName = skinName; StyleChanged?.Invoke(this, EventArgs.Empty); }
         public void SetSkinStyle(string skinName, string palette) { ActiveSvgPaletteName = palette; SetSkinStyle(skinName); }
         public void SetSkinStyle(SkinSvgPalette palette) => SetSkinStyle(SkinName);
         public void SetSkinStyle(SkinStyle skin) => SetSkinStyle(skin.SkinName);
-        public void SetFlatStyle() => Style = LookAndFeelStyle.Flat;
-        public void SetUltraFlatStyle() => Style = LookAndFeelStyle.UltraFlat;
-        public void SetStyle3D() => Style = LookAndFeelStyle.Style3D;
-        public void SetWindowsXPStyle() => UseWindowsXPTheme = true;
         public void Assign(UserLookAndFeel source) { if (source != null) { SkinName = source.SkinName; Style = source.Style; } }
     }
     public partial class SkinSvgPalette { }

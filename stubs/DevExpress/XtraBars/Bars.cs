@@ -62,7 +62,6 @@ namespace DevExpress.XtraBars
     public partial class BarItemAppearances
     {
         public AppearanceObject Normal { get; } = new AppearanceObject();
-        public AppearanceObject Hovered { get; } = new AppearanceObject();
         public AppearanceObject Pressed { get; } = new AppearanceObject();
         public AppearanceObject Disabled { get; } = new AppearanceObject();
     }
@@ -94,12 +93,8 @@ namespace DevExpress.XtraBars
         public Ribbon.RibbonItemStyles RibbonStyle { get; set; }
         public SuperToolTip SuperTip { get; set; }
         public BarItemAppearances ItemAppearance { get; } = new BarItemAppearances();
-        public BarItemAppearances ItemInMenuAppearance { get; } = new BarItemAppearances();
-        public Guid CategoryGuid { get; set; }
         public int Width { get; set; }
         public int GroupIndex { get; set; }
-        public bool AllowHtmlText2 { get; set; }
-        public DefaultBoolean AllowHtmlText { get; set; }
         public BarManager Manager { get; set; }
         public BarItemLinkCollection Links { get; } = new BarItemLinkCollection(null);
         public event ItemClickEventHandler ItemClick;
@@ -154,7 +149,6 @@ namespace DevExpress.XtraBars
             if (t is ToolStripMenuItem mi && ItemShortcut.IsExist) try { mi.ShortcutKeys = ItemShortcut.Key; } catch (InvalidEnumArgumentException) { }
         }
         public void Refresh() => UpdateViews();
-        public void ResetLinks() { }
     }
 
     public partial class BarBaseButtonItem : BarItem
@@ -178,7 +172,6 @@ namespace DevExpress.XtraBars
         public BarButtonStyle ButtonStyle { get; set; }
         public PopupControl DropDownControl { get; set; }
         public bool ActAsDropDown { get; set; }
-        public bool DropDownEnabled { get; set; } = true;
         internal override void OnClick(BarItemLink link)
         {
             if (ButtonStyle == BarButtonStyle.Check || ButtonStyle == BarButtonStyle.CheckDropDown)
@@ -198,7 +191,6 @@ namespace DevExpress.XtraBars
         public BarCheckItem(BarManager manager, bool check) { manager?.Items.Add(this); Checked = check; }
         public bool Checked { get => Down; set { if (Down == value) return; Down = value; CheckedChanged?.Invoke(this, new ItemClickEventArgs(this, null)); } }
         public bool BindableChecked { get => Checked; set => Checked = value; }
-        public BarCheckStyles CheckStyle { get; set; }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
         public DefaultBoolean CloseSubMenuOnClickMode { get; set; }
         public event ItemClickEventHandler CheckedChanged;
@@ -215,18 +207,13 @@ namespace DevExpress.XtraBars
     public partial class BarStaticItem : BarItem
     {
         public StringAlignment TextAlignment { get; set; }
-        public bool AutoSize2 { get; set; }
         public BarStaticItemSize AutoSize { get; set; }
-        public int LeftIndent { get; set; }
-        public int RightIndent { get; set; }
-        public bool ShowImageInToolbar { get; set; } = true;
         public AppearanceObject Appearance => ItemAppearance.Normal;
         internal override ToolStripItem CreateView(BarItemLink link, bool inMenu) => inMenu ? (ToolStripItem)new ToolStripMenuItem { Enabled = false } : new ToolStripStatusLabel();
     }
     public enum BarStaticItemSize { None, Content, Spring }
     public partial class BarHeaderItem : BarStaticItem
     {
-        public int MultiColumn2 { get; set; }
     }
 
     /// <summary>An editor shown in a bar: Edit gives its kind and settings; EditValue follows the editor.</summary>
@@ -247,7 +234,6 @@ namespace DevExpress.XtraBars
         public event CancelEventHandler ShowingEditor;
         public event EventHandler ShownEditor;
         public event EventHandler HiddenEditor;
-        public bool IsEditorVisible => Views.Count > 0;
         internal override ToolStripItem CreateView(BarItemLink link, bool inMenu)
         {
             var ed = edit?.CreateEditor() ?? new TextEdit();
@@ -290,7 +276,6 @@ namespace DevExpress.XtraBars
         public LinksInfo LinksPersistInfo { get; } = new LinksInfo();
         public BarItemLinkCollection ItemLinks { get; }
         public MenuDrawMode MenuDrawMode { get; set; }
-        public bool ShowNavigationHeader2 { get; set; }
         public event EventHandler Popup;
         public event EventHandler CloseUp;
         public BarItemLink AddItem(BarItem item) => ItemLinks.Add(item);
@@ -362,17 +347,11 @@ namespace DevExpress.XtraBars
         public bool BeginGroup { get => beginGroup; set { beginGroup = value; Owner?.Changed(); } }
         public bool Visible { get => visible; set { visible = value; foreach (var v in Item.Views) if (v.Tag == this) Item.UpdateView(v); } }
         public string UserCaption { get; set; }
-        public BarItemPaintStyle UserPaintStyle { get; set; }
-        public int UserWidth { get; set; }
         public string Caption { get => UserCaption ?? Item.Caption; set => UserCaption = value; }
         public Bar Bar => Owner?.OwnerBar;
         internal Ribbon.RibbonControl Ribbon => Owner?.Ribbon;
-        public object LinkedObject => Owner?.OwnerItem ?? (object)Owner?.OwnerBar;
-        public BarItemLink ClonedFromLink => this;
         public BaseEdit ActiveEditor => (Item as BarEditItem)?.ActiveEditor;
-        public Rectangle ScreenBounds { get { var v = Item.Views.FirstOrDefault(x => x.Tag == this); return v?.Owner == null ? Rectangle.Empty : v.Owner.RectangleToScreen(v.Bounds); } }
         public void Focus() { }
-        public void ShowEditor() => ActiveEditor?.Focus();
     }
 
     /// <summary>A link of a sub-menu item; OpenMenu drops its menu down.</summary>
@@ -457,16 +436,11 @@ namespace DevExpress.XtraBars
         public bool DrawDragBorder { get; set; } = true;
         public bool AllowQuickCustomization { get; set; } = true;
         public bool MultiLine { get; set; }
-        public bool DrawSizeGrip { get; set; }
-        public bool AllowRename { get; set; }
         public bool DisableClose { get; set; }
         public bool DisableCustomization { get; set; }
         public bool RotateWhenVertical { get; set; } = true;
         public bool Hidden { get; set; }
-        public bool AutoPopupMode2 { get; set; }
         public bool DrawBorder { get; set; } = true;
-        public int MinHeight { get; set; }
-        public bool AllowCollapse { get; set; }
     }
 
     /// <summary>A tool bar, the main menu or the status bar of a BarManager, shown as a ToolStrip, MenuStrip or StatusStrip.</summary>
@@ -483,7 +457,6 @@ namespace DevExpress.XtraBars
         public int DockCol { get; set; }
         public int DockRow { get; set; }
         public Point FloatLocation { get; set; }
-        public Size FloatSize { get; set; }
         public int Offset { get; set; }
         public BarCanDockStyle CanDockStyle { get; set; } = BarCanDockStyle.All;
         public BarDockStyle DockStyle { get => dockStyle; set { dockStyle = value; Manager?.RebuildBar(this); } }
@@ -491,19 +464,15 @@ namespace DevExpress.XtraBars
         public OptionsBar OptionsBar { get; } = new OptionsBar();
         public LinksInfo LinksPersistInfo { get; } = new LinksInfo();
         public BarItemLinkCollection ItemLinks { get; }
-        public BarAndDockingController Controller { get; set; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public bool Visible { get => visible; set { if (visible == value) return; visible = value; if (Strip != null) Strip.Visible = value; VisibleChanged?.Invoke(this, EventArgs.Empty); } }
         public event EventHandler VisibleChanged;
         public bool IsMainMenu => Manager != null && Manager.MainMenu == this;
-        public bool IsStatusBar => Manager != null && Manager.StatusBar == this;
         internal bool IsMenu => IsMainMenu;
         public BarItemLink AddItem(BarItem item) => ItemLinks.Add(item);
         public void AddItems(BarItem[] items) { foreach (var i in items) ItemLinks.Add(i); }
         public void ClearLinks() => ItemLinks.Clear();
-        public void ApplyDockRowCol() { }
         public void Reset() { }
-        public void DockInfoChanged() { }
         public override string ToString() => BarName ?? Text ?? base.ToString();
     }
 
@@ -537,7 +506,6 @@ namespace DevExpress.XtraBars
         public void AddRange(BarItem[] items) { foreach (var i in items) Add(i); }
         public void Remove(BarItem item) => List.Remove(item);
         public bool Contains(BarItem item) => List.Contains(item);
-        public BarItem FindById(int id) => List.Cast<BarItem>().FirstOrDefault(i => i.Id == id);
         IEnumerator<BarItem> IEnumerable<BarItem>.GetEnumerator() => List.Cast<BarItem>().GetEnumerator();
     }
 
@@ -573,8 +541,6 @@ namespace DevExpress.XtraBars
 
     public partial class StandaloneBarDockControl : BarDockControl
     {
-        public bool AutoSize2 { get; set; }
-        public bool IsVertical { get; set; }
     }
 
     /// <summary>Bars, menus and items of a form. Bars are built when initialisation ends (EndInit/ForceInitialize) and rebuilt when their links change.</summary>
@@ -594,29 +560,13 @@ namespace DevExpress.XtraBars
         public object LargeImages { get; set; }
         public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
         public Docking.DockManager DockManager { get; set; }
-        public BarAndDockingController Controller { get; set; }
-        public bool AllowCustomization { get; set; } = true;
         public bool AllowQuickCustomization { get; set; } = true;
-        public bool AllowShowToolbarsPopup { get; set; } = true;
-        public bool AllowMoveBarOnToolbar { get; set; } = true;
-        public bool ShowFullMenus { get; set; }
-        public bool ShowFullMenusAfterDelay { get; set; } = true;
-        public bool ShowScreenTipsInToolbars { get; set; } = true;
-        public bool ShowShortcutInScreenTips { get; set; } = true;
-        public bool CloseButtonAffectAllTabs { get; set; }
-        public bool TransparentEditors { get; set; }
-        public bool UseAltKeyForMenu { get; set; } = true;
-        public bool AllowItemAnimatedHighlighting { get; set; }
         public ToolTipController ToolTipController { get; set; }
         public BarItemLink ActiveEditItemLink => null;
-        public BarItemLink PressedLink => null;
         public bool IsLoading => init > 0;
         public event ItemClickEventHandler ItemClick;
         public event ItemClickEventHandler ItemPress;
         public event ItemClickEventHandler ItemDoubleClick;
-        public event EventHandler EndCustomization;
-        public event EventHandler StartCustomization;
-        public event HighlightedLinkChangedEventHandler HighlightedLinkChanged;
         internal void RaiseItemClick(ItemClickEventArgs e) { ItemPress?.Invoke(this, e); ItemClick?.Invoke(this, e); }
 
         public void BeginInit() => init++;
@@ -624,9 +574,6 @@ namespace DevExpress.XtraBars
         public void BeginUpdate() => init++;
         public void EndUpdate() => EndInit();
         public void ForceInitialize() => Build();
-        public void ForceLinkCreate() => Build();
-        public void BeginCustomization() { }
-        public void EndCustomization2() { }
         void BuildSoon() { if (form.IsHandleCreated) Build(); else form.HandleCreated += (s, e) => { if (!built) Build(); }; }
 
         void Build()
@@ -673,16 +620,8 @@ namespace DevExpress.XtraBars
         }
         public void SaveLayoutToXml(string path) { using (var f = File.Create(path)) SaveLayoutToStream(f); }
         public void RestoreLayoutFromXml(string path) { using (var f = File.OpenRead(path)) RestoreLayoutFromStream(f); }
-        public void SaveToRegistry(string path) { }
-        public void RestoreFromRegistry(string path) { }
 
         readonly Dictionary<Control, PopupMenu> popups = new Dictionary<Control, PopupMenu>();
-        public void SetPopupContextMenu(Control control, PopupMenu menu)
-        {
-            popups[control] = menu;
-            control.MouseUp += (s, e) => { if (e.Button == MouseButtons.Right && popups.TryGetValue(control, out var m) && m != null) m.ShowPopup(control.PointToScreen(e.Location)); };
-        }
-        public PopupMenu GetPopupContextMenu(Control control) => popups.TryGetValue(control, out var m) ? m : null;
     }
     public partial class HighlightedLinkChangedEventArgs : EventArgs { public BarItemLink Link { get; internal set; } public BarItemLink PrevLink { get; internal set; } }
     public delegate void HighlightedLinkChangedEventHandler(object sender, HighlightedLinkChangedEventArgs e);
@@ -705,7 +644,6 @@ namespace DevExpress.XtraBars
         public bool ShowCaption { get; set; }
         public MenuDrawMode MenuDrawMode { get; set; }
         public bool Visible => strip != null && strip.Visible;
-        public bool Opened => Visible;
         public event CancelEventHandler BeforePopup;
         public event EventHandler Popup;
         public event EventHandler CloseUp;
@@ -737,9 +675,6 @@ namespace DevExpress.XtraBars
         public BarManager Manager { get; set; }
         public Ribbon.RibbonControl Ribbon { get; set; }
         public bool ShowCloseButton { get; set; }
-        public bool ShowSizeGrip { get; set; }
-        public bool CloseOnOuterMouseClick { get; set; } = true;
-        public bool CloseOnLostFocus { get; set; } = true;
         ToolStripDropDown drop;
         public void ShowPopup(Point screenPoint)
         {
@@ -760,7 +695,6 @@ namespace DevExpress.XtraBars.Ribbon.Gallery
         public bool AllowHoverImages { get; set; }
         public int ColumnCount { get; set; }
         public int RowCount { get; set; }
-        public bool ShowItemText { get; set; }
         public bool FixedHoverImageSize { get; set; }
         public System.Drawing.Size ImageSize { get; set; }
         public Utils.Locations ItemImageLocation { get; set; }

@@ -17,15 +17,11 @@ namespace DevExpress.XtraBars.Docking
         public bool AllowDockAsTabbedDocument { get; set; } = true;
         public bool ShowCloseButton { get; set; } = true;
         public bool ShowMaximizeButton { get; set; } = true;
-        public bool ShowAutoHideButton { get; set; } = true;
-        public bool AllowFloating { get; set; } = true;
-        public bool FloatOnDblClick { get; set; } = true;
     }
     public partial class DockingOptions
     {
         public Helpers.HidePanelsImmediatelyMode HidePanelsImmediately { get; set; }
         public bool ShowCloseButton { get; set; } = true;
-        public bool FloatOnDblClick { get; set; } = true;
     }
 
     /// <summary>Holds the controls of a dock panel.</summary>
@@ -48,7 +44,6 @@ namespace DevExpress.XtraBars.Docking
         public Guid ID { get; set; }
         public DockPanelOptions Options { get; } = new DockPanelOptions();
         public Size OriginalSize { get; set; }
-        public Size FloatSize { get; set; }
         public Point FloatLocation { get; set; }
         public DockManager DockManager { get; internal set; }
         public ControlContainer ControlContainer => Controls.OfType<ControlContainer>().FirstOrDefault();
@@ -57,7 +52,6 @@ namespace DevExpress.XtraBars.Docking
         public event EventHandler ClosingPanel;
         public void Close() { ClosingPanel?.Invoke(this, EventArgs.Empty); Visibility = DockVisibility.Hidden; }
         public void Show() => Visibility = DockVisibility.Visible;
-        public void HideImmediately() => Visibility = DockVisibility.Hidden;
     }
 
     public partial class DockPanelCollection : CollectionBase
@@ -78,9 +72,7 @@ namespace DevExpress.XtraBars.Docking
         public DockPanelCollection Panels => RootPanels;
         public List<string> TopZIndexControls { get; } = new List<string>();
         public DockingOptions DockingOptions { get; } = new DockingOptions();
-        public BarAndDockingController Controller { get; set; }
         public Utils.Menu.IDXMenuManager MenuManager { get; set; }
-        public DockPanel ActivePanel { get; set; }
         public void BeginInit() { }
         public void EndInit()
         {
@@ -94,7 +86,6 @@ namespace DevExpress.XtraBars.Docking
             foreach (Control c in Form.Controls.Cast<Control>().ToArray())
                 if (TopZIndexControls.Contains(c.GetType().FullName)) c.SendToBack();
         }
-        public DockPanel AddPanel(DockingStyle dock) { var p = new DockPanel { Dock = dock }; RootPanels.Add(p); Form?.Controls.Add(p); return p; }
         public void SaveLayoutToXml(string path) { }
         public void RestoreLayoutFromXml(string path) { }
     }

@@ -81,7 +81,6 @@ namespace DevExpress.XtraBars.Navigation
     public partial class AccordionOptionsMinimizing
     {
         public AccordionControlState State { get; set; }
-        public bool AllowMinimizeMode { get; set; } = true;
     }
 
     /// <summary>A menu of groups and items. A group asks for its content (ExpandStateChanging) when it is opened.</summary>
@@ -110,8 +109,6 @@ namespace DevExpress.XtraBars.Navigation
         public AccordionControlViewType ViewType { get; set; }
         public ShowFilterControl ShowFilterControl { get; set; }
         public AccordionOptionsMinimizing OptionsMinimizing { get; } = new AccordionOptionsMinimizing();
-        public bool AllowItemSelection { get; set; }
-        public AccordionControlElement SelectedElement { get => tree.SelectedNode?.Tag as AccordionControlElement; set { if (value?.Node != null) tree.SelectedNode = value.Node; } }
         public event ElementClickEventHandler ElementClick;
         public event ExpandStateChangingEventHandler ExpandStateChanging;
         public event FilterContentEventHandler FilterContent;
@@ -175,7 +172,6 @@ namespace DevExpress.XtraTabbedMdi
         public XtraTabbedMdiManager() { tabs.SelectedIndexChanged += (s, e) => { if (!syncing && tabs.SelectedTab?.Tag is XtraMdiTabPage p) p.MdiChild.Activate(); }; }
         public XtraTabbedMdiManager(IContainer container) : this() { container?.Add(this); }
         public List<XtraMdiTabPage> Pages { get; } = new List<XtraMdiTabPage>();
-        public XtraMdiTabPage SelectedPage { get => Pages.FirstOrDefault(p => p.MdiChild == parent?.ActiveMdiChild); set => value?.MdiChild.Activate(); }
         public XtraTab.PageAppearances AppearancePage { get; } = new XtraTab.PageAppearances();
         public event MdiTabPageEventHandler PageAdded;
         public event MdiTabPageEventHandler PageRemoved;
@@ -217,7 +213,6 @@ namespace DevExpress.XtraTabbedMdi
         }
         public Utils.ToolTipController ToolTipController { get; set; }
         public XtraTab.ClosePageButtonShowMode ClosePageButtonShowMode { get; set; }
-        public Utils.DefaultBoolean ShowHeaderFocus { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }

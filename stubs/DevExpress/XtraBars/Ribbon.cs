@@ -25,14 +25,11 @@ namespace DevExpress.XtraBars.Ribbon
         public string Name { get; set; }
         public bool Visible { get; set; } = true;
         public bool Enabled { get; set; } = true;
-        public bool ShowCaptionButton { get; set; }
         public Utils.DefaultBoolean CaptionButtonVisible { get; set; }
         public bool AllowTextClipping { get; set; } = true;
         public object Tag { get; set; }
         public BarItemImageOptions ImageOptions { get; } = new BarItemImageOptions();
         public BarItemLinkCollection ItemLinks { get; }
-        public RibbonPage Ribbon2 => Page;
-        public event EventHandler CaptionButtonClick;
     }
     public partial class RibbonPageGroupCollection : CollectionBase
     {
@@ -91,7 +88,6 @@ namespace DevExpress.XtraBars.Ribbon
     public partial class RibbonQuickAccessToolbar
     {
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection(null);
-        public bool ShowCustomizeItem { get; set; } = true;
         /// <summary>The quick access toolbar layout file keeps the names of its items; restoring it removes the links of items it does not name.</summary>
         public void SaveLayoutToXml(string path) =>
             new System.Xml.Linq.XDocument(new System.Xml.Linq.XElement("Toolbar", ItemLinks.Cast<BarItemLink>().Select(l => new System.Xml.Linq.XElement("Item", new System.Xml.Linq.XAttribute("Name", l.Item.Name ?? ""))))).Save(path);
@@ -131,16 +127,7 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }
         public RibbonMdiMergeStyle MdiMergeStyle { get; set; }
         public ShowPageHeadersMode ShowPageHeadersMode { get; set; }
-        public bool ShowApplicationButton2 { get; set; }
         public Utils.DefaultBoolean ShowApplicationButton { get; set; }
-        public bool ShowToolbarCustomizeItem { get; set; } = true;
-        public bool ShowExpandCollapseButton2 { get; set; }
-        public Utils.DefaultBoolean ShowExpandCollapseButton { get; set; }
-        public bool ShowDisplayOptionsMenuButton2 { get; set; }
-        public Utils.DefaultBoolean ShowDisplayOptionsMenuButton { get; set; }
-        public bool ShowQatLocationSelector { get; set; } = true;
-        public bool ShowSearchItem { get; set; }
-        public Utils.DefaultBoolean ShowMoreCommandsButton { get; set; }
         public bool Minimized { get => tabs.Height < 40; set { } }
         public bool AutoSizeItems { get; set; }
         public Utils.DefaultBoolean TransparentEditorsMode { get; set; }
@@ -151,11 +138,7 @@ namespace DevExpress.XtraBars.Ribbon
         public object ApplicationButtonDropDownControl { get; set; }
         public BarItemLinkCollection PageHeaderItemLinks { get; } = new BarItemLinkCollection(null);
         public BarItemLinkCollection QuickToolbarItemLinks => Toolbar.ItemLinks;
-        public Image ApplicationIcon { get; set; }
         public string ApplicationButtonText { get; set; }
-        public string ApplicationCaption { get; set; }
-        public string ApplicationDocumentCaption { get; set; }
-        public object OptionsTouch { get; } = new object();
         public RibbonPage SelectedPage
         {
             get => Pages.Cast<RibbonPage>().FirstOrDefault(p => p.Tab != null && p.Tab == tabs.SelectedTab);
@@ -258,7 +241,6 @@ namespace DevExpress.XtraBars.Ribbon
     {
         public RibbonControl Ribbon { get; set; }
         public RibbonStatusBar StatusBar { get; set; }
-        public Utils.DefaultBoolean AllowDisplayRibbon { get; set; }
         public RibbonVisibility RibbonVisibility { get; set; }
     }
     public enum RibbonVisibility { Auto, Visible, Hidden }
@@ -269,7 +251,6 @@ namespace DevExpress.XtraBars.Ribbon
         public ApplicationMenu(IContainer container) : base(container) { }
         public Control RightPaneControlContainer { get; set; }
         public bool ShowRightPane { get; set; }
-        public int RightPaneWidth { get; set; }
         public Control BottomPaneControlContainer { get; set; }
     }
 }

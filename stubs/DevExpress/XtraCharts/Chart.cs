@@ -40,7 +40,6 @@ namespace DevExpress.DashboardWin
         public void LoadDashboard(string path) { doc = XDocument.Load(path); DashboardSource = path; Show(); }
         public void LoadDashboardLayout(string path) => LoadDashboard(path);
         public void SaveDashboardLayout(string path) { (doc ?? new XDocument(new XElement("Dashboard"))).Save(path); }
-        public void ReloadData() => Show();
         new void Show()
         {
             list.Items.Clear();

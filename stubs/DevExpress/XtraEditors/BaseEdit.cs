@@ -46,7 +46,6 @@ namespace DevExpress.XtraEditors
         protected virtual RepositoryItem CreateRepositoryItem() => new RepositoryItem();
         protected virtual Control CreateInner() => null;
         [Browsable(false)] public RepositoryItem Properties => properties;
-        public virtual string EditorTypeName => GetType().Name;
 
         public event EventHandler EditValueChanged;
         public event ChangingEventHandler EditValueChanging;
@@ -57,10 +56,7 @@ namespace DevExpress.XtraEditors
         public bool IsModified { get; set; }
         public string ErrorText { get; set; }
         public ErrorIconAlignment ErrorIconAlignment { get; set; }
-        public Image ErrorImage { get; set; }
-        public DefaultBoolean AllowHtmlTextInToolTip { get; set; }
         public string ToolTip { get; set; }
-        public string ToolTipTitle { get; set; }
         public ToolTipIconType ToolTipIconType { get; set; }
         public SuperToolTip SuperTip { get; set; }
         public ToolTipController ToolTipController { get; set; }
@@ -68,7 +64,6 @@ namespace DevExpress.XtraEditors
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public BorderStyles BorderStyle { get => Properties.BorderStyle; set => Properties.BorderStyle = value; }
         public new bool Focused => ContainsFocus;
-        public bool EditorContainsFocus => ContainsFocus;
         public virtual bool ReadOnly { get => Properties.ReadOnly; set => Properties.ReadOnly = value; }
 
         public virtual object EditValue
@@ -143,11 +138,7 @@ namespace DevExpress.XtraEditors
         public void EndInit() { Properties.EndInit(); if (init > 0) init--; OnPropertiesChanged(); }
         public virtual void Reset() => EditValue = null;
         public virtual void SelectAll() { (Inner as TextBoxBase)?.SelectAll(); (Inner as ComboBox)?.SelectAll(); }
-        public bool DoValidate() { var e = new CancelEventArgs(); OnValidating(e); if (!e.Cancel) OnValidated(EventArgs.Empty); return !e.Cancel; }
-        public void ShowToolTip() { }
         public void Refresh(bool all) => Refresh();
-        public virtual void SendKey(object message, KeyPressEventArgs e) { }
-        public virtual void SendMouse(MouseEventArgs e) { }
     }
 
     public enum ToolTipIconType { None, Application, Asterisk, Error, Exclamation, Hand, Information, Question, Warning, WindLogo }
@@ -163,7 +154,6 @@ namespace DevExpress.XtraEditors
             return tb;
         }
         public new RepositoryItemTextEdit Properties => (RepositoryItemTextEdit)base.Properties;
-        public TextBox MaskBox => Inner as TextBox;
         protected override void UpdateDisplay()
         {
             if (Inner == null) return;
@@ -295,7 +285,6 @@ namespace DevExpress.XtraEditors
         }
         public virtual void ShowPopup() { if (RaiseQueryPopUp()) IsPopupOpen = true; }
         public virtual void ClosePopup() { if (IsPopupOpen) { IsPopupOpen = false; RaiseClosed(EditValue, false); } }
-        public void CancelPopup() => ClosePopup();
     }
 
     /// <summary>Combo box over Properties.Items; EditValue is the chosen item or the typed text.</summary>
@@ -418,7 +407,6 @@ namespace DevExpress.XtraEditors
         }
         /// <summary>The data source row of the current value.</summary>
         public object GetSelectedDataRow() => Properties.GetRowByKeyValue(EditValue);
-        public object GetColumnValue(string fieldName) => Properties.GetField(GetSelectedDataRow(), fieldName);
         public int ItemIndex
         {
             get { var rows = Properties.Rows; var r = GetSelectedDataRow(); return rows == null || r == null ? -1 : rows.IndexOf(r); }
@@ -610,7 +598,6 @@ namespace DevExpress.XtraEditors
             Box.CheckAlign = Properties.GlyphAlignment == HorzAlignment.Far ? ContentAlignment.MiddleRight : ContentAlignment.MiddleLeft;
             base.OnPropertiesChanged();
         }
-        public void Toggle() => Checked = !Checked;
     }
 
     /// <summary>Radio buttons over Properties.Items; EditValue is the chosen item's Value.</summary>
@@ -685,7 +672,6 @@ namespace DevExpress.XtraEditors
             }
             base.OnPropertiesChanged();
         }
-        public void LoadImage() { using (var d = new OpenFileDialog()) if (d.ShowDialog(this) == DialogResult.OK) EditValue = Image.FromFile(d.FileName); }
     }
 
     /// <summary>Progress bar: Position within Properties.Minimum..Maximum.</summary>
@@ -701,9 +687,7 @@ namespace DevExpress.XtraEditors
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); PositionChanged?.Invoke(this, EventArgs.Empty); }
         public bool ShowProgressInTaskBar { get; set; }
         public void PerformStep() => Position += Properties.Step;
-        public void Increment(int value) => Position += value;
         public void Decrement(int value) => Position -= value;
-        public void ResetProgress() => Position = Properties.Minimum;
         protected override void UpdateDisplay() { if (Inner != null) Bar.Value = Math.Max(Bar.Minimum, Math.Min(Bar.Maximum, Position)); }
         protected internal override void OnPropertiesChanged()
         {

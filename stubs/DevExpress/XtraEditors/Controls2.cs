@@ -25,12 +25,8 @@ namespace DevExpress.XtraEditors
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public FormIconOptions IconOptions { get; } = new FormIconOptions();
-        public DefaultBoolean ShowMdiChildCaptionInParentTitle { get; set; }
-        public bool AllowFormSkin { get; set; } = true;
         public DefaultBoolean AllowFormGlass { get; set; }
         public FormBorderEffect FormBorderEffect { get; set; }
-        public DefaultBoolean AllowMdiBar { get; set; }
-        public bool IsMdiChildOf(Form f) => MdiParent == f;
     }
     public enum FormBorderEffect { Default, None, Shadow, Glow }
 
@@ -60,11 +56,9 @@ namespace DevExpress.XtraEditors
         public Size SvgImageSize { get; set; }
         public ImageLocation Location { get => location; set { location = value; Changed?.Invoke(); } }
         public ImageAlignToText ImageToTextAlignment { get; set; }
-        public int ImageToTextIndent { get; set; } = -1;
         public object ImageList { get; set; }
         public int ImageIndex { get; set; } = -1;
         public bool AllowGlyphSkinning { get; set; }
-        public DefaultBoolean EnableTransparency { get; set; }
     }
     public partial class SimpleButtonImageOptions : BaseButtonImageOptions { }
     public partial class LabelControlImageOptions : BaseButtonImageOptions
@@ -90,10 +84,7 @@ namespace DevExpress.XtraEditors
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public BorderStyles ButtonStyle { get; set; }
         public PaintStyles PaintStyle { get; set; }
-        public bool AllowFocus { get => GetStyle(ControlStyles.Selectable); set { SetStyle(ControlStyles.Selectable, value); TabStop = value; } }
         public DefaultBoolean AllowGlyphSkinning { get; set; }
-        public bool AutoWidthInLayoutControl { get; set; }
-        public DefaultBoolean ShowFocusRectangle { get; set; }
         public SuperToolTip SuperTip { get; set; }
         public string ToolTip { get; set; }
         public new Image Image { get => ImageOptions.Image; set => ImageOptions.Image = value; }
@@ -141,7 +132,6 @@ namespace DevExpress.XtraEditors
             if (!(Checked && GroupIndex >= 0 && !AllowAllUnchecked)) Checked = !Checked;
             base.OnClick(e);
         }
-        public void Toggle() => Checked = !Checked;
     }
 
     public partial class DropDownButton : SimpleButton
@@ -167,12 +157,7 @@ namespace DevExpress.XtraEditors
         public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
         public LabelControlImageOptions ImageOptions { get; } = new LabelControlImageOptions();
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
-        public bool AllowHtmlString { get; set; }
-        public bool LineVisible { get; set; }
-        public LabelLineOrientation LineOrientation { get; set; }
         public LineStyle LineStyle { get; set; }
-        public Color LineColor { get; set; }
-        public bool ShowLineShadow { get; set; }
         public ImageAlignToText ImageAlignToText { get; set; }
         public SuperToolTip SuperTip { get; set; }
         public string ToolTip { get; set; }
@@ -204,7 +189,6 @@ namespace DevExpress.XtraEditors
     {
         public string Text { get; set; }
         public string Link { get; set; }
-        public MouseEventArgs MouseArgs { get; set; }
     }
     public delegate void HyperlinkClickEventHandler(object sender, HyperlinkClickEventArgs e);
 
@@ -220,8 +204,6 @@ namespace DevExpress.XtraEditors
             get => borderStyle;
             set { borderStyle = value; base.BorderStyle = value == BorderStyles.NoBorder ? System.Windows.Forms.BorderStyle.None : value == BorderStyles.Style3D ? System.Windows.Forms.BorderStyle.Fixed3D : System.Windows.Forms.BorderStyle.FixedSingle; }
         }
-        public bool AllowTouchScroll { get; set; }
-        public bool AutoScrollMinSize2 { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -234,9 +216,6 @@ namespace DevExpress.XtraEditors
         public GroupControl() { SetStyle(ControlStyles.ResizeRedraw, true); }
         public AppearanceObject AppearanceCaption { get; } = new AppearanceObject();
         public bool ShowCaption { get => showCaption; set { showCaption = value; PerformLayout(); Invalidate(); } }
-        public Locations CaptionLocation { get; set; }
-        public HorzAlignment CaptionImageLocation { get; set; }
-        public GroupCaptionImageOptions CaptionImageOptions { get; } = new GroupCaptionImageOptions();
         public override Rectangle DisplayRectangle
         {
             get { var r = base.DisplayRectangle; if (showCaption) { r.Y += CaptionHeight; r.Height -= CaptionHeight; } return r; }
@@ -313,9 +292,6 @@ namespace DevExpress.XtraEditors
                 SplitGroupPanelCollapsed?.Invoke(this, new SplitGroupPanelCollapsedEventArgs(p == SplitCollapsePanel.Panel1 ? Panel1 : Panel2, value));
             }
         }
-        public bool IsPanelCollapsed => Panel1Collapsed || Panel2Collapsed;
-        public void SetPanelCollapsed(bool value) => Collapsed = value;
-        public bool ShowSplitGlyph { get; set; }
         public DefaultBoolean ShowCaption { get; set; }
         void ApplyPosition()
         {
@@ -345,18 +321,8 @@ namespace DevExpress.XtraEditors
         public ListBoxControl() { Appearance.Bind(this); }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
-        public BorderStyles BorderStyle2 { get; set; }
-        public bool HotTrackItems { get; set; }
-        public string ItemCount => Items.Count.ToString();
-        public object GetItem(int index) => Items[index];
         public void MakeItemVisible(int index) { if (index >= 0 && index < Items.Count) TopIndex = Math.Max(0, index - Math.Max(1, ClientSize.Height / Math.Max(1, ItemHeight)) + 1); }
         public string GetItemText(int index) => GetItemText(Items[index]);
-        public object GetItemValue(int index)
-        {
-            if (string.IsNullOrEmpty(ValueMember)) return Items[index];
-            var pd = TypeDescriptor.GetProperties(Items[index]).Find(ValueMember, true);
-            return pd == null ? Items[index] : pd.GetValue(Items[index]);
-        }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -371,8 +337,6 @@ namespace DevExpress.XtraEditors
     /// <summary>Message boxes: plain calls show a MessageBox; calls with XtraMessageBoxArgs show a small form with one SimpleButton per result.</summary>
     public static partial class XtraMessageBox
     {
-        public static bool AllowHtmlText { get; set; }
-        public static DefaultBoolean SmartTextWrap { get; set; }
         public static DialogResult Show(string text) => MessageBox.Show(text);
         public static DialogResult Show(string text, string caption) => MessageBox.Show(text, caption);
         public static DialogResult Show(string text, string caption, MessageBoxButtons buttons) => MessageBox.Show(text, caption, buttons);
@@ -431,7 +395,6 @@ namespace DevExpress.XtraEditors
     public partial class AutoCloseOptions
     {
         public int Delay { get; set; }
-        public bool ShowTimerOnDefaultButton { get; set; }
     }
 
     public partial class XtraMessageBoxArgs
@@ -446,7 +409,6 @@ namespace DevExpress.XtraEditors
         public Icon Icon { get; set; }
         public Image ImageOptions { get; set; }
         public int DefaultButtonIndex { get; set; }
-        public DefaultBoolean AllowHtmlText { get; set; }
         public AutoCloseOptions AutoCloseOptions { get; } = new AutoCloseOptions();
         public event XtraMessageShowingEventHandler Showing;
         internal void RaiseShowing(Form f) => Showing?.Invoke(this, new XtraMessageShowingArgs(f, this));
@@ -531,7 +493,6 @@ namespace DevExpress.XtraEditors.Mask
         public partial class DateTime
         {
             public string MaskExpression { get; set; }
-            public bool UseAdvancingCaret { get; set; }
         }
         public partial class Numeric
         {

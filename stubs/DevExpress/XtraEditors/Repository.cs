@@ -24,10 +24,7 @@ namespace DevExpress.XtraEditors.Repository
         public string Name { get; set; }
         public object Tag { get; set; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceFocused { get; } = new AppearanceObject();
         public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceReadOnly { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceDropDown { get; } = new AppearanceObject();
         public bool ReadOnly { get => readOnly; set { readOnly = value; Changed(); } }
         public bool AutoHeight { get; set; } = true;
         public bool AllowFocused { get; set; } = true;
@@ -35,9 +32,7 @@ namespace DevExpress.XtraEditors.Repository
         public FormatInfo DisplayFormat { get; set; }
         public FormatInfo EditFormat { get; set; }
         public string NullText { get; set; } = "";
-        public DefaultBoolean AllowMouseWheel { get; set; }
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
-        public virtual string EditorTypeName => GetType().Name.Replace("RepositoryItem", "");
         public bool IsLoading => init > 0;
 
         public event EventHandler EditValueChanged;
@@ -102,12 +97,6 @@ namespace DevExpress.XtraEditors.Repository
         public Mask.MaskType MaskType { get; set; }
         public string EditMask { get; set; } = "";
         public bool UseMaskAsDisplayFormat { get; set; }
-        public bool SaveLiteral { get; set; } = true;
-        public bool ShowPlaceHolders { get; set; } = true;
-        public char PlaceHolder { get; set; } = '_';
-        public bool IgnoreMaskBlank { get; set; } = true;
-        public Mask.AutoCompleteType AutoComplete { get; set; }
-        public bool BeepOnError { get; set; }
         public System.Globalization.CultureInfo Culture { get; set; }
     }
 
@@ -120,13 +109,9 @@ namespace DevExpress.XtraEditors.Repository
         public CharacterCasing CharacterCasing { get => casing; set { casing = value; Changed(); } }
         public MaskProperties Mask { get; } = new MaskProperties();
         public Mask.MaskSettings MaskSettings { get; } = new Mask.MaskSettings();
-        public string NullValuePrompt { get; set; }
-        public bool NullValuePromptShowForEmptyValue { get; set; }
-        public bool ValidateOnEnterKey { get; set; }
         public EditValueChangedFiringMode EditValueChangedFiringMode { get; set; }
         public int EditValueChangedDelay { get; set; }
         public bool HideSelection { get; set; } = true;
-        public bool AllowNullInput { get; set; } = true;
         public HorzAlignment TextAlignment { get; set; }
         public override BaseEdit CreateEditor() => new TextEdit();
         public override string GetDisplayText(object editValue)
@@ -152,11 +137,7 @@ namespace DevExpress.XtraEditors.Repository
 
     public partial class RepositoryItemPopupBase : RepositoryItemButtonEdit
     {
-        public bool PopupSizeable { get; set; }
         public bool ShowDropDown { get; set; } = true;
-        public Size PopupFormSize { get; set; }
-        public Size PopupFormMinSize { get; set; }
-        public bool ImmediatePopup { get; set; }
         public event CloseUpEventHandler CloseUp;
         public event ClosedEventHandler Closed;
         public event CancelEventHandler QueryPopUp;
@@ -171,10 +152,7 @@ namespace DevExpress.XtraEditors.Repository
     {
         public RepositoryItemComboBox() { Items.CollectionChanged += (s, e) => Changed(); }
         public ComboBoxItemCollection Items { get; } = new ComboBoxItemCollection();
-        public int DropDownRows { get; set; } = 7;
         public bool Sorted { get; set; }
-        public bool AutoComplete { get; set; } = true;
-        public bool CycleOnDblClick { get; set; } = true;
         public event EventHandler SelectedIndexChanged;
         public event EventHandler SelectedValueChanged;
         internal void RaiseSelectedIndexChanged(object s) { SelectedIndexChanged?.Invoke(s, EventArgs.Empty); SelectedValueChanged?.Invoke(s, EventArgs.Empty); }
@@ -188,10 +166,7 @@ namespace DevExpress.XtraEditors.Repository
         public string DisplayMember { get => displayMember; set { displayMember = value ?? ""; Changed(); } }
         public string ValueMember { get => valueMember; set { valueMember = value ?? ""; Changed(); } }
         public string KeyMember { get; set; }
-        public TextEditStyles SearchMode { get; set; }
         public bool ShowFooter { get; set; }
-        public int PopupWidth { get; set; }
-        public event EventHandler EditValueChangedLookUp;
 
         /// <summary>The rows of the data source and their field accessors.</summary>
         internal IList Rows => dataSource == null ? null : ListBindingHelper.GetList(dataSource) as IList;
@@ -218,13 +193,6 @@ namespace DevExpress.XtraEditors.Repository
             foreach (var r in rows) if (SameValue(GetField(r, ValueMember), keyValue)) return r;
             return null;
         }
-        public object GetKeyValueByDisplayText(string text)
-        {
-            var rows = Rows; if (rows == null) return null;
-            foreach (var r in rows) if (string.Equals(Convert.ToString(GetField(r, DisplayMember)), text)) return GetField(r, ValueMember);
-            return null;
-        }
-        public object GetDisplayValueByKeyValue(object keyValue) => GetField(GetRowByKeyValue(keyValue), DisplayMember);
         public override string GetDisplayText(object editValue)
         {
             var row = GetRowByKeyValue(editValue);
@@ -235,16 +203,7 @@ namespace DevExpress.XtraEditors.Repository
     public partial class RepositoryItemLookUpEdit : RepositoryItemLookUpEditBase
     {
         public LookUpColumnInfoCollection Columns { get; } = new LookUpColumnInfoCollection();
-        public bool ShowHeader { get; set; } = true;
-        public int DropDownRows { get; set; } = 7;
-        public object GetDataSourceValue(string fieldName, int rowIndex) { var rows = Rows; return rows == null || rowIndex < 0 || rowIndex >= rows.Count ? null : GetField(rows[rowIndex], fieldName); }
         public int GetDataSourceRowIndex(string fieldName, object value) { var rows = Rows; if (rows != null) for (int i = 0; i < rows.Count; i++) if (SameValue(GetField(rows[i], fieldName), value)) return i; return -1; }
-        public void PopulateColumns()
-        {
-            Columns.Clear();
-            if (DataSource == null) return;
-            foreach (PropertyDescriptor pd in ListBindingHelper.GetListItemProperties(DataSource)) Columns.Add(new LookUpColumnInfo(pd.Name));
-        }
         public void BestFit() { }
         public override BaseEdit CreateEditor() => new LookUpEdit();
     }
@@ -254,9 +213,6 @@ namespace DevExpress.XtraEditors.Repository
         XtraGrid.Views.Grid.GridView view;
         public XtraGrid.Views.Grid.GridView View { get => view ?? (view = new XtraGrid.Views.Grid.GridView()); set => view = value; }
         public XtraGrid.Views.Grid.GridView PopupView { get => View; set => View = value; }
-        public bool ShowClearButton { get; set; } = true;
-        public bool ShowAddNewButton { get; set; }
-        public event EventHandler AddNewValue;
         public override BaseEdit CreateEditor() => new SearchLookUpEdit();
     }
 
@@ -271,13 +227,10 @@ namespace DevExpress.XtraEditors.Repository
         public RepositoryItemDateEdit CalendarTimeProperties => this;
         public CalendarView CalendarView { get; set; }
         public Popup.VistaDisplayMode VistaDisplayMode { get; set; }
-        public DefaultBoolean VistaEditTime { get; set; }
         public DefaultBoolean CalendarTimeEditing { get; set; }
         public DefaultBoolean CalendarDateEditing { get; set; }
         public DateTime MinValue { get; set; } = DateTime.MinValue;
         public DateTime MaxValue { get; set; } = DateTime.MaxValue;
-        public bool ShowToday { get; set; } = true;
-        public bool ShowClear { get; set; } = true;
         public string EditMask { get => Mask.EditMask; set => Mask.EditMask = value; }
         public override BaseEdit CreateEditor() => new DateEdit();
     }
@@ -287,7 +240,6 @@ namespace DevExpress.XtraEditors.Repository
         public ScrollBars ScrollBars { get; set; } = ScrollBars.Vertical;
         public bool WordWrap { get; set; } = true;
         public bool AcceptsTab { get; set; }
-        public int LinesCount { get; set; }
         public override BaseEdit CreateEditor() => new MemoEdit();
     }
 
@@ -328,8 +280,6 @@ namespace DevExpress.XtraEditors.Repository
         public DefaultBoolean ShowZoomSubMenu { get; set; }
         public CameraMenuItemVisibility ShowCameraMenuItem { get; set; }
         public bool ShowScrollBars { get; set; }
-        public int ZoomPercent { get; set; } = 100;
-        public ContentAlignment PictureAlignment { get; set; } = ContentAlignment.MiddleCenter;
         public override BaseEdit CreateEditor() => new PictureEdit();
     }
 
@@ -339,10 +289,7 @@ namespace DevExpress.XtraEditors.Repository
         public int Maximum { get => max; set { max = value; Changed(); } }
         public int Minimum { get => min; set { min = value; Changed(); } }
         public int Step { get; set; } = 10;
-        public bool ShowTitle { get; set; }
         public bool PercentView { get; set; } = true;
-        public Color StartColor { get; set; }
-        public Color EndColor { get; set; }
         public override BaseEdit CreateEditor() => new ProgressBarControl();
     }
 
@@ -356,15 +303,11 @@ namespace DevExpress.XtraEditors.Repository
     {
         public decimal MinValue { get; set; }
         public decimal MaxValue { get; set; }
-        public decimal Increment { get; set; } = 1;
-        public bool IsFloatValue { get; set; } = true;
         public override BaseEdit CreateEditor() => new SpinEdit();
     }
 
     public partial class RepositoryItemSearchControl : RepositoryItemButtonEdit
     {
-        public bool ShowClearButton { get; set; } = true;
-        public bool ShowSearchButton { get; set; } = true;
         public override BaseEdit CreateEditor() => new SearchControl();
     }
     public partial class ClearButton : EditorButton { public ClearButton() : base(ButtonPredefines.Clear) { } }

@@ -59,7 +59,6 @@ namespace DevExpress.Utils.Drawing
         public void FillRectangle(Brush b, Rectangle r) => Graphics.FillRectangle(b, r);
         public void FillRectangle(Color c, Rectangle r) { using (var b = new SolidBrush(c)) Graphics.FillRectangle(b, r); }
         public void DrawString(string s, Font f, Brush b, Rectangle r, StringFormat sf) => Graphics.DrawString(s, f, b, r, sf);
-        public Brush GetSolidBrush(Color c) => new SolidBrush(c);
     }
 }
 
@@ -73,35 +72,17 @@ namespace DevExpress.XtraGrid.Columns
         bool allowEdit = true, readOnly;
         public bool AllowEdit { get => allowEdit; set { allowEdit = value; Changed?.Invoke(); } }
         public bool ReadOnly { get => readOnly; set { readOnly = value; Changed?.Invoke(); } }
-        public bool AllowFocus { get; set; } = true;
         public DefaultBoolean AllowSort { get; set; }
         public DefaultBoolean AllowGroup { get; set; }
-        public bool AllowMove { get; set; } = true;
-        public bool AllowSize { get; set; } = true;
         public bool FixedWidth { get; set; }
-        public bool ShowInCustomizationForm { get; set; } = true;
-        public bool AllowShowHide { get; set; } = true;
         public bool ShowCaption { get; set; } = true;
-        public bool Printable2 { get; set; } = true;
-        public DefaultBoolean Printable { get; set; }
         public bool TabStop { get; set; } = true;
-        public bool ImmediateUpdateRowPosition2 { get; set; }
-        public DefaultBoolean AllowMerge { get; set; }
-        public bool AllowIncrementalSearch { get; set; } = true;
     }
 
     public partial class OptionsColumnFilter
     {
-        public bool AllowFilter { get; set; } = true;
-        public bool AllowAutoFilter { get; set; } = true;
         public AutoFilterCondition AutoFilterCondition { get; set; }
-        public bool ImmediateUpdateAutoFilter { get; set; } = true;
         public FilterPopupMode FilterPopupMode { get; set; }
-        public bool ShowEmptyDateFilter { get; set; } = true;
-        public bool AllowFilterModeChanging2 { get; set; }
-        public DefaultBoolean AllowFilterModeChanging { get; set; }
-        public bool ShowBlanksFilterItems2 { get; set; }
-        public DefaultBoolean ShowBlanksFilterItems { get; set; }
     }
     public enum AutoFilterCondition { Default, Like, Equals, Contains, BeginsWith, EndsWith }
     public enum FilterPopupMode { Default, List, CheckedList, DateSmart, Date, DateAlt, Excel }
@@ -131,9 +112,7 @@ namespace DevExpress.XtraGrid.Columns
         void Changed() => View?.ColumnsChanged();
         public string Name { get; set; }
         public string FieldName { get => fieldName; set { fieldName = value; Changed(); } }
-        public string FieldNameSortGroup { get; set; }
         public string Caption { get => caption; set { caption = value; Changed(); } }
-        public string CustomizationCaption { get; set; }
         public string GetCaption() => string.IsNullOrEmpty(caption) ? SplitName(fieldName) : caption;
         public string GetTextCaption() => GetCaption();
         static string SplitName(string s) => s ?? "";
@@ -168,13 +147,9 @@ namespace DevExpress.XtraGrid.Columns
         public int Width { get => width; set { width = value; Changed(); } }
         internal int WidthSilent { set => width = value; }
         public int MinWidth { get; set; }
-        public int MaxWidth { get; set; }
         public int AbsoluteIndex => View == null ? -1 : View.Columns.IndexOf(this);
-        public int ColumnHandle => AbsoluteIndex;
         public RepositoryItem ColumnEdit { get => columnEdit; set { columnEdit = value; Changed(); } }
-        public RepositoryItem RealColumnEdit => columnEdit ?? new RepositoryItemTextEdit();
         public FormatInfo DisplayFormat { get; } = new FormatInfo();
-        public FormatInfo GroupFormat { get; } = new FormatInfo();
         public OptionsColumn OptionsColumn { get; } = new OptionsColumn();
         public OptionsColumnFilter OptionsFilter { get; } = new OptionsColumnFilter();
         public AppearanceObject AppearanceCell { get; } = new AppearanceObject();
@@ -189,22 +164,17 @@ namespace DevExpress.XtraGrid.Columns
         public ColumnSortMode SortMode { get; set; }
         public int GroupIndex { get => groupIndex; set { groupIndex = value; View?.ApplyFilterAndSort(); } }
         internal int GroupIndexSilent { set => groupIndex = value; }
-        public ColumnGroupInterval GroupInterval { get; set; }
         public UnboundColumnType UnboundType { get; set; }
         public string UnboundExpression { get; set; }
-        public string UnboundDataType2 { get; set; }
-        public Type UnboundDataType { get; set; }
         public FixedStyle Fixed { get; set; }
         public string ToolTip { get; set; }
         public object Tag { get; set; }
         public Type ColumnType => View?.Source == null ? typeof(object) : ListBindingHelper.GetListItemProperties(View.Source.DataSource).Find(fieldName ?? "", true)?.PropertyType ?? typeof(object);
         public GridColumnSummaryItemCollection Summary { get; }
         public GridColumnSummaryItem SummaryItem => Summary.Count > 0 ? Summary[0] : Summary.Add(SummaryItemType.None);
-        public ColumnView View2 => View;
         public Views.Grid.GridView GridView => View as Views.Grid.GridView;
         public bool ReadOnly => OptionsColumn.ReadOnly || (columnEdit?.ReadOnly ?? false);
         public bool ShowUnboundExpressionMenu { get; set; }
-        public bool IsFiltered => !string.IsNullOrEmpty(filterInfo.FilterString);
         public void BestFit() { var g = View?.GridControl?.Grid; if (g == null) return; foreach (DataGridViewColumn dc in g.Columns) if (dc.Tag == this) { dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells; width = dc.Width; dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet; } }
         public void ClearFilter() => FilterInfo = new ColumnFilterInfo();
         public override string ToString() => GetCaption();
@@ -312,7 +282,6 @@ namespace DevExpress.XtraGrid
         public void Clear() => view.ClearSorting();
         public void Add(GridColumnSortInfo info) { info.Column.SortIndex = view.Columns.Cast<Columns.GridColumn>().Count(c => c.SortOrder != Data.ColumnSortOrder.None); info.Column.SortOrder = info.SortOrder; }
         public void Add(Columns.GridColumn column, Data.ColumnSortOrder order) => Add(new GridColumnSortInfo(column, order));
-        public void ClearAndAddRange(GridColumnSortInfo[] infos) { view.BeginUpdate(); Clear(); foreach (var i in infos) Add(i); view.EndUpdate(); }
         public int Count => view.Columns.Cast<Columns.GridColumn>().Count(c => c.SortOrder != Data.ColumnSortOrder.None);
     }
 
@@ -321,11 +290,9 @@ namespace DevExpress.XtraGrid
     {
         public string Name { get; set; }
         public Columns.GridColumn Column { get; set; }
-        public Columns.GridColumn ColumnApplyTo { get; set; }
         public bool ApplyToRow { get; set; }
         public bool Enabled { get; set; } = true;
         public XtraEditors.FormatConditionRuleBase Rule { get; set; }
-        public bool StopIfTrue { get; set; }
     }
     public partial class GridFormatRuleCollection : CollectionBase
     {
@@ -342,7 +309,6 @@ namespace DevExpress.XtraGrid
         public Columns.GridColumn Column { get; set; }
         public object Tag { get; set; }
         public object Value1 { get; set; }
-        public object Value2 { get; set; }
         public string Expression { get; set; }
         public bool ApplyToRow { get; set; }
         public bool Enabled { get; set; } = true;
@@ -373,7 +339,6 @@ namespace DevExpress.XtraEditors
     {
         public XtraEditors.FormatCondition Condition { get; set; }
         public object Value1 { get; set; }
-        public object Value2 { get; set; }
     }
     public enum FormatCondition { None, Equal, NotEqual, Between, NotBetween, Less, Greater, GreaterOrEqual, LessOrEqual, Expression }
 }

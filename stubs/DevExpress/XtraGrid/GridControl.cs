@@ -50,13 +50,10 @@ namespace DevExpress.XtraGrid
         public ViewRepositoryCollection Views => ViewCollection;
         public GridLevelNode LevelTree { get; } = new GridLevelNode();
         public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
-        public PersistentRepository ExternalRepository { get; set; }
         public Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public Utils.ToolTipController ToolTipController { get; set; }
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public bool UseEmbeddedNavigator { get; set; }
-        public bool ShowOnlyPredefinedDetails { get; set; }
-        public bool UseDisabledStatePainter { get; set; } = true;
         public ControlNavigator EmbeddedNavigator { get; } = new ControlNavigator();
         public bool IsLoading => init > 0;
         public bool IsPrintingAvailable => true;
@@ -72,7 +69,6 @@ namespace DevExpress.XtraGrid
         public void EndUpdate() => Grid.ResumeLayout();
 
         public void ShowPrintPreview() => mainView?.ShowPrintPreview();
-        public void ShowRibbonPrintPreview() => ShowPrintPreview();
         public void Print() => mainView?.Print();
         public void ExportToXls(string path) => mainView?.ExportToXls(path);
         public void ExportToXlsx(string path) => mainView?.ExportToXlsx(path);
@@ -85,7 +81,6 @@ namespace DevExpress.XtraGrid
     public partial class ControlNavigator
     {
         public ControlNavigatorButtons Buttons { get; } = new ControlNavigatorButtons();
-        public bool TextStringVisible { get; set; }
     }
     public partial class ControlNavigatorButtons
     {
@@ -93,7 +88,6 @@ namespace DevExpress.XtraGrid
         public NavigatorButton Remove { get; } = new NavigatorButton();
         public NavigatorButton Edit { get; } = new NavigatorButton();
         public NavigatorButton EndEdit { get; } = new NavigatorButton();
-        public NavigatorButton CancelEdit { get; } = new NavigatorButton();
     }
     public partial class NavigatorButton { public bool Visible { get; set; } = true; public bool Enabled { get; set; } = true; }
 

@@ -42,21 +42,14 @@ namespace DevExpress.XtraGrid.Views.Grid
         public AppearanceObject RowSeparator { get; } = new AppearanceObject();
         public AppearanceObject Preview { get; } = new AppearanceObject();
         public AppearanceObject HorzLine { get; } = new AppearanceObject();
-        public AppearanceObject VertLine { get; } = new AppearanceObject();
         public AppearanceObject FixedLine { get; } = new AppearanceObject();
         public AppearanceObject Empty { get; } = new AppearanceObject();
         public AppearanceObject CustomizationFormHint { get; } = new AppearanceObject();
         public AppearanceObject ColumnFilterButton { get; } = new AppearanceObject();
         public AppearanceObject ColumnFilterButtonActive { get; } = new AppearanceObject();
-        public AppearanceObject FooterPanel { get; } = new AppearanceObject();
         public AppearanceObject GroupPanel { get; } = new AppearanceObject();
-        public AppearanceObject GroupRow { get; } = new AppearanceObject();
-        public AppearanceObject GroupFooter { get; } = new AppearanceObject();
         public AppearanceObject ViewCaption { get; } = new AppearanceObject();
         public AppearanceObject FilterPanel { get; } = new AppearanceObject();
-        public AppearanceObject DetailTip { get; } = new AppearanceObject();
-        public AppearanceObject GroupButton { get; } = new AppearanceObject();
-        public AppearanceObject FilterCloseButton { get; } = new AppearanceObject();
     }
 
     public partial class GridOptionsView
@@ -71,29 +64,11 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ShowIndicator { get => showIndicator; set { showIndicator = value; Changed?.Invoke(); } }
         public bool ShowColumnHeaders { get => showColumnHeaders; set { showColumnHeaders = value; Changed?.Invoke(); } }
         public bool ShowViewCaption { get; set; }
-        public bool ShowHorizontalLines2 { get; set; }
-        public DefaultBoolean ShowHorizontalLines { get; set; }
-        public DefaultBoolean ShowVerticalLines { get; set; }
-        public bool ShowPreview { get; set; }
-        public bool ShowDetailButtons { get; set; } = true;
-        public bool ShowGroupedColumns { get; set; }
-        public bool ShowChildrenInGroupPanel { get; set; }
-        public bool EnableAppearanceEvenRow { get; set; }
         public bool EnableAppearanceOddRow { get; set; }
         public bool RowAutoHeight { get; set; }
-        public bool ColumnHeaderAutoHeight2 { get; set; }
-        public DefaultBoolean ColumnHeaderAutoHeight { get; set; }
-        public bool AllowCellMerge { get; set; }
-        public bool AllowHtmlDrawHeaders { get; set; }
-        public bool AllowHtmlDrawGroups { get; set; }
         public ShowFilterPanelMode ShowFilterPanelMode { get; set; }
         public GroupFooterShowMode GroupFooterShowMode { get; set; }
         public NewItemRowPosition NewItemRowPosition { get => newItemRow; set { newItemRow = value; Changed?.Invoke(); } }
-        public ShowButtonModeEnum ShowButtonMode { get; set; }
-        public int GroupDrawMode { get; set; }
-        public bool BestFitMaxRowCount2 { get; set; }
-        public int BestFitMaxRowCount { get; set; } = -1;
-        public DefaultBoolean WaitAnimationOptions { get; set; }
         public bool AnimationType { get; set; }
     }
 
@@ -104,72 +79,34 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool MultiSelect { get => multi; set { multi = value; Changed?.Invoke(); } }
         public GridMultiSelectMode MultiSelectMode { get => mode; set { mode = value; Changed?.Invoke(); } }
         public bool EnableAppearanceFocusedCell { get; set; } = true;
-        public bool EnableAppearanceFocusedRow { get; set; } = true;
         public bool EnableAppearanceHideSelection { get; set; } = true;
-        public bool InvertSelection { get; set; }
-        public bool UseIndicatorForSelection { get; set; } = true;
-        public DefaultBoolean ShowCheckBoxSelectorInColumnHeader { get; set; }
-        public DefaultBoolean ShowCheckBoxSelectorInGroupRow { get; set; }
-        public int CheckBoxSelectorColumnWidth { get; set; }
-        public bool ResetSelectionClickOutsideCheckboxSelector { get; set; }
     }
 
     public partial class GridOptionsCustomization
     {
         public bool AllowSort { get; set; } = true;
         public bool AllowGroup { get; set; } = true;
-        public bool AllowFilter { get; set; } = true;
         public bool AllowColumnMoving { get; set; } = true;
         public bool AllowColumnResizing { get; set; } = true;
-        public bool AllowQuickHideColumns { get; set; } = true;
-        public bool AllowRowSizing { get; set; }
-        public bool AllowChangeColumnParent { get; set; }
-        public bool AllowBandMoving { get; set; } = true;
-        public bool AllowBandResizing { get; set; } = true;
-        public bool ShowBandsInCustomizationForm { get; set; } = true;
-        public DefaultBoolean AllowHtmlDrawHeaders { get; set; }
-        public int CustomizationFormSearchBoxVisible { get; set; }
     }
 
     public partial class GridOptionsMenu
     {
-        public bool EnableColumnMenu { get; set; } = true;
-        public bool EnableGroupPanelMenu { get; set; } = true;
-        public bool EnableFooterMenu { get; set; } = true;
-        public bool ShowAutoFilterRowItem { get; set; } = true;
-        public bool ShowGroupSortSummaryItems { get; set; } = true;
         public bool ShowConditionalFormattingItem { get; set; }
-        public bool ShowAddNewSummaryItem2 { get; set; }
-        public DefaultBoolean ShowAddNewSummaryItem { get; set; }
-        public bool ShowDateTimeGroupIntervalItems { get; set; } = true;
-        public bool ShowSplitItem { get; set; } = true;
-        public bool ShowFooterItem { get; set; }
     }
 
     public partial class GridOptionsDetail
     {
-        public bool EnableMasterViewMode { get; set; } = true;
-        public bool ShowDetailTabs { get; set; } = true;
-        public bool AllowZoomDetail { get; set; } = true;
-        public bool AllowExpandEmptyDetails { get; set; }
-        public DefaultBoolean SmartDetailExpand { get; set; }
         public DetailMode DetailMode { get; set; }
     }
     public enum DetailMode { Default, Classic, Embedded }
 
     public partial class GridOptionsNavigation
     {
-        public bool EnterMoveNextColumn { get; set; }
-        public bool AutoFocusNewRow { get; set; }
-        public bool AutoMoveRowFocus { get; set; } = true;
-        public bool UseTabKey { get; set; } = true;
     }
 
     public partial class GridOptionsHint
     {
-        public bool ShowCellHints { get; set; } = true;
-        public bool ShowColumnHeaderHints { get; set; } = true;
-        public bool ShowFooterHints { get; set; } = true;
     }
 
     public partial class RowStyleEventArgs : EventArgs
@@ -177,7 +114,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public RowStyleEventArgs(int rowHandle, AppearanceObject appearance) { RowHandle = rowHandle; Appearance = appearance; }
         public int RowHandle { get; }
         public AppearanceObject Appearance { get; }
-        public bool HighPriority { get; set; }
         public DevExpress.XtraGrid.Views.Base.GridRowCellState State { get; internal set; }
     }
     public delegate void RowStyleEventHandler(object sender, RowStyleEventArgs e);
@@ -234,7 +170,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public GridHitInfo HitInfo { get; }
         public Point Point { get; }
         public bool Allow { get; set; } = true;
-        public bool HitTestBool => HitInfo != null;
     }
     public delegate void PopupMenuShowingEventHandler(object sender, PopupMenuShowingEventArgs e);
 
@@ -245,7 +180,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public Data.SummaryItemType SummaryType { get; set; }
         public string SummaryFormat { get; set; }
         public Utils.Menu.DXMenuItem DXMenuItem { get; }
-        public Menu.GridStringId MenuItemId { get; internal set; }
         public GridMenuType MenuType { get; internal set; }
         public bool Handled { get => Cancel; set => Cancel = value; }
     }
@@ -261,30 +195,15 @@ namespace DevExpress.XtraGrid.Views.Grid
         public GridView(GridControl grid) : this() { GridControl = grid; }
         void ApplyOptionsSafe() { if (Grid != null && Grid.DataSource != null) { ApplyOptions(); BuildGridColumns(); } }
         public GridViewAppearances Appearance { get; } = new GridViewAppearances();
-        public GridViewAppearances AppearancePrint { get; } = new GridViewAppearances();
         public GridOptionsView OptionsView { get; } = new GridOptionsView();
         public GridOptionsSelection OptionsSelection { get; } = new GridOptionsSelection();
         public GridOptionsCustomization OptionsCustomization { get; } = new GridOptionsCustomization();
         public GridOptionsMenu OptionsMenu { get; } = new GridOptionsMenu();
-        public GridOptionsDetail OptionsDetail { get; } = new GridOptionsDetail();
-        public GridOptionsNavigation OptionsNavigation { get; } = new GridOptionsNavigation();
-        public GridOptionsHint OptionsHint { get; } = new GridOptionsHint();
         public DrawFocusRectStyle FocusRectStyle { get; set; }
         public string VertScrollTipFieldName { get; set; }
-        public string GroupPanelText { get; set; }
-        public string NewItemRowText { get; set; }
-        public string PreviewFieldName { get; set; }
         public int IndicatorWidth { get; set; } = -1;
         public int RowHeight { get; set; } = -1;
-        public int ColumnPanelRowHeight { get; set; } = -1;
-        public int FixedLineWidth { get; set; } = 2;
-        public int LevelIndent { get; set; } = -1;
-        public int PreviewIndent { get; set; } = -1;
         public bool Details { get; set; }
-        public GridColumn[] GroupedColumns => Columns.Cast<GridColumn>().Where(c => c.GroupIndex >= 0).OrderBy(c => c.GroupIndex).ToArray();
-        public int GroupCount => GroupedColumns.Length;
-        public XtraGrid.GridGroupSummaryItemCollection GroupSummary { get; } = new XtraGrid.GridGroupSummaryItemCollection();
-        public int TopRowIndex { get => Grid?.FirstDisplayedScrollingRowIndex ?? 0; set { if (Grid != null && value >= 0 && value < Grid.Rows.Count) Grid.FirstDisplayedScrollingRowIndex = value; } }
 
         public event RowStyleEventHandler RowStyle;
         public event RowCellStyleEventHandler RowCellStyle;
@@ -294,7 +213,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event RowCellCustomDrawEventHandler CustomDrawCell;
         public event PopupMenuShowingEventHandler PopupMenuShowing;
         public event GridMenuItemClickEventHandler GridMenuItemClick;
-        public event CalcRowHeightEventHandler CalcRowHeight;
 
         internal override bool ColumnAutoWidth => OptionsView.ColumnAutoWidth;
         internal override bool OptionsCustomizationAllowSort => OptionsCustomization.AllowSort;
@@ -397,21 +315,8 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public void BestFitColumns() { Grid?.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells); }
         public void BestFitColumns(bool onlyVisible) => BestFitColumns();
-        public void ExpandAllGroups() { }
-        public void CollapseAllGroups() { }
-        public void ExpandGroupRow(int rowHandle) { }
-        public void CollapseGroupRow(int rowHandle) { }
-        public bool GetRowExpanded(int rowHandle) => true;
-        public void SetRowExpanded(int rowHandle, bool expanded) { }
-        public void SetMasterRowExpanded(int rowHandle, bool expanded) { }
-        public bool GetMasterRowExpanded(int rowHandle) => false;
-        public void CollapseAllDetails() { }
-        public int GetChildRowCount(int rowHandle) => 0;
-        public int GetChildRowHandle(int rowHandle, int childIndex) => GridControl.InvalidRowHandle;
-        public int GetParentRowHandle(int rowHandle) => GridControl.InvalidRowHandle;
         public void MakeRowVisible(int rowHandle) { var g = Grid; if (g != null && rowHandle >= 0 && rowHandle < g.Rows.Count && !g.Rows[rowHandle].Displayed) g.FirstDisplayedScrollingRowIndex = rowHandle; }
         public void MakeRowVisible(int rowHandle, bool invalidate) => MakeRowVisible(rowHandle);
-        public void MakeColumnVisible(GridColumn column) { }
         public void ShowFindPanel() { OptionsFind.AlwaysVisible = true; }
         public bool IsFindPanelVisible => OptionsFind.AlwaysVisible || FindFilterText != "";
         public void CancelSelection() => ClearSelection();
@@ -423,17 +328,6 @@ namespace DevExpress.XtraGrid.Views.Grid
             Columns.Add(c);
             return c;
         }
-        public void HideFindPanel() { OptionsFind.AlwaysVisible = false; ClearFindFilter(); }
-        public void ShowCustomization() { }
-        public void HideCustomization() { }
-        public void ShowFilterEditor(GridColumn column) { }
-        public void ClearSelection2() => ClearSelection();
-        public void FocusInvalidRow() { }
-        public void ShowPrintPreview2() => ShowPrintPreview();
-        public void ShowRibbonPrintPreview() => ShowPrintPreview();
-        public GridColumn GetNearestColumn(int x) => CalcHitInfo(new Point(x, 1)).Column;
-        public bool IsRowVisible2(int rowHandle) => true;
-        public RowVisibleState IsRowVisible(int rowHandle) { var g = Grid; return g != null && rowHandle >= 0 && rowHandle < g.Rows.Count && g.Rows[rowHandle].Displayed ? RowVisibleState.Visible : RowVisibleState.Hidden; }
     }
     public enum RowVisibleState { Visible, Partially, Hidden }
 
@@ -466,16 +360,8 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public GridHitTest HitTest { get; internal set; }
         public Point HitPoint { get; internal set; }
         public GridView View { get; internal set; }
-        public bool IsValid => HitTest != GridHitTest.None;
         public bool InRow => RowHandle != GridControl.InvalidRowHandle && (HitTest == GridHitTest.RowCell || HitTest == GridHitTest.RowIndicator || HitTest == GridHitTest.Row);
-        public bool InRowCell => HitTest == GridHitTest.RowCell;
-        public bool InDataRow => InRow && RowHandle >= 0;
-        public bool InColumn => HitTest == GridHitTest.Column;
         public bool InColumnPanel => HitTest == GridHitTest.Column || HitTest == GridHitTest.ColumnPanel;
-        public bool InGroupPanel => HitTest == GridHitTest.GroupPanel;
-        public bool InGroupColumn => false;
-        public bool InFooter => HitTest == GridHitTest.Footer;
-        public bool InFilterPanel => HitTest == GridHitTest.FilterPanel;
     }
 
     public partial class IndicatorObjectInfoArgs
@@ -484,7 +370,6 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public Rectangle Bounds { get; internal set; }
         public string DisplayText { get; set; }
         public int ImageIndex { get; set; } = -1;
-        public bool IsRowIndicator => RowHandle >= 0;
     }
 
     public partial class GridViewInfo { }

@@ -27,14 +27,11 @@ namespace DevExpress.XtraGrid.Views.Base
         public string ViewCaption { get; set; }
         public object Tag { get; set; }
         public XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
-        public int DetailHeight { get; set; }
         public bool IsLoading { get; private set; }
         public object DataSource => GridControl?.DataSource;
         public virtual int RowCount => 0;
         public bool Editable => IsEditable();
         protected virtual bool IsEditable() => false;
-        public BaseView ParentView => null;
-        public BaseView SourceView => this;
         public event EventHandler Click;
         public event EventHandler DoubleClick;
         public event KeyEventHandler KeyDown;
@@ -63,15 +60,11 @@ namespace DevExpress.XtraGrid.Views.Base
         internal virtual void Bind() { }
         internal virtual void Detach() { }
         public virtual void RefreshData() => Bind();
-        public virtual void LayoutChanged() { }
         public virtual void BeginUpdate() { }
         public virtual void EndUpdate() { }
-        public void BeginDataUpdate() => BeginUpdate();
-        public void EndDataUpdate() => EndUpdate();
         public void BeginInit() => IsLoading = true;
         public void EndInit() { IsLoading = false; GridControl?.Rebind(); }
         public void Invalidate() => GridControl?.Grid.Invalidate();
-        public bool IsFocusedView => GridControl != null && GridControl.ContainsFocus;
         public void Focus() => GridControl?.Grid.Focus();
         public virtual bool IsEditing => false;
         public virtual void CloseEditor() { }
@@ -141,7 +134,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public int ListSourceRowIndex { get; internal set; }
         public object Row { get; internal set; }
         public bool IsGetData { get; internal set; }
-        public bool IsSetData => !IsGetData;
         public object Value { get; set; }
     }
     public delegate void CustomColumnDataEventHandler(object sender, CustomColumnDataEventArgs e);
@@ -181,15 +173,11 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         public GridColumnCollection Columns { get; }
         public GridFormatRuleCollection FormatRules { get; } = new GridFormatRuleCollection();
-        public StyleFormatConditionCollection FormatConditions { get; } = new StyleFormatConditionCollection();
-        public ViewFilter ActiveFilter => new ViewFilter(this);
         public bool ActiveFilterEnabled { get; set; } = true;
-        public GridColumnSortInfoCollection SortInfo => new GridColumnSortInfoCollection(this);
         public ColumnViewOptionsBehavior OptionsBehavior { get; } = new ColumnViewOptionsBehavior();
         public ColumnViewOptionsFind OptionsFind { get; } = new ColumnViewOptionsFind();
         public ColumnViewOptionsFilter OptionsFilter { get; } = new ColumnViewOptionsFilter();
         public OptionsLayoutGrid OptionsLayout { get; } = new OptionsLayoutGrid();
-        public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
         public GridOptionsClipboard OptionsClipboard { get; } = new GridOptionsClipboard();
 
         public event FocusedRowChangedEventHandler FocusedRowChanged;
@@ -211,7 +199,6 @@ namespace DevExpress.XtraGrid.Views.Base
         internal DataGridView Grid => GridControl?.Grid;
         protected override bool IsEditable() => OptionsBehavior.Editable && !OptionsBehavior.ReadOnly;
         public override int RowCount => Grid == null || Source == null ? 0 : Grid.Rows.Count - (Grid.AllowUserToAddRows ? 1 : 0);
-        public int DataRowCount => RowCount;
 
         internal override void Detach() { Unhook(); }
 
@@ -249,7 +236,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public override void RefreshData() { if (OwnView == null && Source != null) Source.ResetBindings(false); else Bind(); }
         public void RefreshRow(int rowHandle) => Grid?.InvalidateRow(rowHandle);
         public void InvalidateRow(int rowHandle) => RefreshRow(rowHandle);
-        public void InvalidateRows() => Grid?.Invalidate();
 
         void PopulateFrom(object list)
         {
@@ -259,16 +245,12 @@ namespace DevExpress.XtraGrid.Views.Base
                 Columns.AddField(pd.Name).Visible = true;
             }
         }
-        public void PopulateColumns() { Columns.Clear(); Bind(); }
-        public void PopulateColumns(object dataSource) { Columns.Clear(); PopulateFrom(ListBindingHelper.GetList(dataSource)); BuildGridColumns(); }
 
         internal List<GridColumn> VisibleColumnsOrdered()
         {
             var l = Columns.Cast<GridColumn>().Where(c => c.Visible).ToList();
             return l.OrderBy(c => c.VisibleIndex < 0 ? int.MaxValue : c.VisibleIndex).ThenBy(c => c.AbsoluteIndex).ToList();
         }
-        public GridColumn GetVisibleColumn(int visibleIndex) { var l = VisibleColumnsOrdered(); return visibleIndex >= 0 && visibleIndex < l.Count ? l[visibleIndex] : null; }
-        public List<GridColumn> VisibleColumns => VisibleColumnsOrdered();
 
         /// <summary>Makes one DataGridView column per visible GridColumn, in VisibleIndex order.</summary>
         internal void BuildGridColumns()
@@ -319,15 +301,9 @@ namespace DevExpress.XtraGrid.Views.Base
 
         public override void BeginUpdate() => updating++;
         public override void EndUpdate() { if (updating > 0 && --updating == 0) ColumnsChanged(); }
-        public void BeginSort() => BeginUpdate();
-        public void EndSort() => EndUpdate();
 
         // ---- rows ----
         public const int InvalidRowHandle = GridControl.InvalidRowHandle;
-        public bool IsValidRowHandle(int rowHandle) => rowHandle >= 0 && rowHandle < RowCount || (rowHandle == GridControl.NewItemRowHandle && Grid != null && Grid.AllowUserToAddRows);
-        public bool IsDataRow(int rowHandle) => rowHandle >= 0 && rowHandle < RowCount;
-        public bool IsNewItemRow(int rowHandle) => rowHandle == GridControl.NewItemRowHandle;
-        public virtual bool IsGroupRow(int rowHandle) => false;
         public object GetRow(int rowHandle)
         {
             var g = Grid; if (g == null) return null;
@@ -335,31 +311,12 @@ namespace DevExpress.XtraGrid.Views.Base
             return rowHandle >= 0 && rowHandle < g.Rows.Count ? g.Rows[rowHandle].DataBoundItem : null;
         }
         public DataRow GetDataRow(int rowHandle) => (GetRow(rowHandle) as DataRowView)?.Row;
-        public object GetFocusedRow() => GetRow(FocusedRowHandle);
         public DataRow GetFocusedDataRow() => GetDataRow(FocusedRowHandle);
         public int GetDataSourceRowIndex(int rowHandle)
         {
             var item = GetRow(rowHandle); if (item == null) return -1;
             if (item is DataRowView drv) return drv.Row.Table.Rows.IndexOf(drv.Row);
             return sourceList?.IndexOf(item) ?? -1;
-        }
-        public int GetRowHandle(int dataSourceIndex)
-        {
-            var g = Grid; if (g == null) return InvalidRowHandle;
-            for (int i = 0; i < RowCount; i++) if (GetDataSourceRowIndex(i) == dataSourceIndex) return i;
-            return InvalidRowHandle;
-        }
-        public int GetVisibleIndex(int rowHandle) => rowHandle;
-        public int GetVisibleRowHandle(int visibleIndex) => visibleIndex >= 0 && visibleIndex < RowCount ? visibleIndex : InvalidRowHandle;
-        public int LocateByValue(string fieldName, object value)
-        {
-            for (int i = 0; i < RowCount; i++) if (XtraEditors.Repository.RepositoryItemLookUpEditBase.SameValue(GetRowCellValue(i, fieldName), value)) return i;
-            return InvalidRowHandle;
-        }
-        public int LocateByValue(int startRowHandle, GridColumn column, object value)
-        {
-            for (int i = Math.Max(0, startRowHandle); i < RowCount; i++) if (XtraEditors.Repository.RepositoryItemLookUpEditBase.SameValue(GetRowCellValue(i, column), value)) return i;
-            return InvalidRowHandle;
         }
 
         // ---- cell values ----
@@ -383,14 +340,6 @@ namespace DevExpress.XtraGrid.Views.Base
             var c = Columns.ColumnByFieldName(fieldName);
             return c != null ? GetRowCellValue(rowHandle, c) : ReadField(GetRow(rowHandle), fieldName);
         }
-        public object GetFocusedRowCellValue(GridColumn column) => GetRowCellValue(FocusedRowHandle, column);
-        public object GetFocusedRowCellValue(string fieldName) => GetRowCellValue(FocusedRowHandle, fieldName);
-        public object GetListSourceRowCellValue(int listSourceRowIndex, string fieldName)
-        {
-            object item = OwnView != null ? (listSourceRowIndex >= 0 && listSourceRowIndex < OwnView.Table.Rows.Count ? (object)OwnView.Table.Rows[listSourceRowIndex] : null) : (sourceList != null && listSourceRowIndex >= 0 && listSourceRowIndex < sourceList.Count ? sourceList[listSourceRowIndex] : null);
-            if (item is DataRow dr) return dr.Table.Columns.Contains(fieldName) ? dr[fieldName] : null;
-            return ReadField(item, fieldName);
-        }
         public string GetRowCellDisplayText(int rowHandle, GridColumn column)
         {
             var v = GetRowCellValue(rowHandle, column);
@@ -403,9 +352,6 @@ namespace DevExpress.XtraGrid.Views.Base
             return t;
         }
         public string GetRowCellDisplayText(int rowHandle, string fieldName) => GetRowCellDisplayText(rowHandle, Columns.ColumnByFieldName(fieldName));
-        public string GetFocusedRowCellDisplayText(GridColumn column) => GetRowCellDisplayText(FocusedRowHandle, column);
-        public string GetFocusedRowCellDisplayText(string fieldName) => GetRowCellDisplayText(FocusedRowHandle, fieldName);
-        public string GetFocusedDisplayText() => GetRowCellDisplayText(FocusedRowHandle, FocusedColumn);
 
         public void SetRowCellValue(int rowHandle, GridColumn column, object value)
         {
@@ -429,8 +375,6 @@ namespace DevExpress.XtraGrid.Views.Base
             if (c != null) SetRowCellValue(rowHandle, c, value);
             else if (GetRow(rowHandle) is DataRowView drv && drv.Row.Table.Columns.Contains(fieldName)) drv[fieldName] = value ?? DBNull.Value;
         }
-        public void SetFocusedRowCellValue(GridColumn column, object value) => SetRowCellValue(FocusedRowHandle, column, value);
-        public void SetFocusedRowCellValue(string fieldName, object value) => SetRowCellValue(FocusedRowHandle, fieldName, value);
         public object FocusedValue
         {
             get => GetRowCellValue(FocusedRowHandle, FocusedColumn);
@@ -496,14 +440,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 foreach (DataGridViewColumn dc in g.Columns) if (dc.Tag == value && g.CurrentCell != null) { g.CurrentCell = g.Rows[g.CurrentCell.RowIndex].Cells[dc.Index]; return; }
             }
         }
-        public void MoveFirst() => FocusedRowHandle = 0;
-        public void MoveLast() => FocusedRowHandle = RowCount - 1;
-        public void MoveLastVisible() => MoveLast();
-        public void MoveNext() => FocusedRowHandle = Math.Min(RowCount - 1, FocusedRowHandle + 1);
-        public void MovePrev() => FocusedRowHandle = Math.Max(0, FocusedRowHandle - 1);
-        public void MoveBy(int delta) => FocusedRowHandle = Math.Max(0, Math.Min(RowCount - 1, FocusedRowHandle + delta));
         public bool IsFirstRow => FocusedRowHandle == 0;
-        public bool IsLastRow => FocusedRowHandle == RowCount - 1;
 
         internal void CheckFocusChange()
         {
@@ -527,16 +464,8 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         public bool IsRowSelected(int rowHandle) => GetSelectedRows().Contains(rowHandle);
         public void SelectRow(int rowHandle) { var g = Grid; if (g != null && rowHandle >= 0 && rowHandle < g.Rows.Count) g.Rows[rowHandle].Selected = true; }
-        public void UnselectRow(int rowHandle) { var g = Grid; if (g != null && rowHandle >= 0 && rowHandle < g.Rows.Count) { g.Rows[rowHandle].Selected = false; foreach (DataGridViewCell c in g.Rows[rowHandle].Cells) c.Selected = false; } }
-        public void SelectRange(int startRowHandle, int endRowHandle) { for (int i = Math.Min(startRowHandle, endRowHandle); i <= Math.Max(startRowHandle, endRowHandle); i++) SelectRow(i); }
-        public void SelectRows(int startRowHandle, int endRowHandle) => SelectRange(startRowHandle, endRowHandle);
         public virtual void SelectAll() => Grid?.SelectAll();
         public void ClearSelection() => Grid?.ClearSelection();
-        public void SelectCell(int rowHandle, GridColumn column)
-        {
-            var g = Grid; if (g == null || rowHandle < 0 || rowHandle >= g.Rows.Count) return;
-            foreach (DataGridViewColumn dc in g.Columns) if (dc.Tag == column) g.Rows[rowHandle].Cells[dc.Index].Selected = true;
-        }
         public GridCell[] GetSelectedCells()
         {
             var g = Grid; if (g == null) return new GridCell[0];
@@ -553,12 +482,8 @@ namespace DevExpress.XtraGrid.Views.Base
         // ---- editing ----
         public BaseViewEditor ActiveEditor => Grid?.EditingControl == null ? null : new BaseViewEditor(Grid.EditingControl);
         public override bool IsEditing => Grid?.IsCurrentCellInEditMode == true;
-        public void ShowEditor() => Grid?.BeginEdit(true);
-        public void HideEditor() => Grid?.CancelEdit();
-        public bool PostEditor() { var g = Grid; if (g == null || !g.IsCurrentCellInEditMode) return true; return g.CommitEdit(DataGridViewDataErrorContexts.Commit); }
         public override void CloseEditor() { var g = Grid; if (g != null && g.IsCurrentCellInEditMode) g.EndEdit(); }
         public override bool UpdateCurrentRow() { CloseEditor(); var g = Grid; if (g != null && g.IsCurrentRowDirty) g.EndEdit(); Source?.EndEdit(); return true; }
-        public void CancelUpdateCurrentRow() { Grid?.CancelEdit(); Source?.CancelEdit(); }
         public void AddNewRow()
         {
             if (Source == null) return;
@@ -573,16 +498,13 @@ namespace DevExpress.XtraGrid.Views.Base
             if (item is DataRowView drv) drv.Delete();
             else if (item != null && Source != null) Source.Remove(item);
         }
-        public void DeleteSelectedRows() { foreach (var h in GetSelectedRows().OrderByDescending(x => x)) DeleteRow(h); }
 
         // ---- filter and sort ----
         public string ActiveFilterString { get => activeFilter; set { activeFilter = value ?? ""; ApplyFilterAndSort(); ColumnFilterChanged?.Invoke(this, EventArgs.Empty); } }
         public string FindFilterText { get => findText; set => ApplyFindFilter(value); }
         public void ApplyFindFilter(string text) { findText = text ?? ""; ApplyFilterAndSort(); }
-        public void ClearFindFilter() => ApplyFindFilter("");
         public void ClearColumnsFilter() { activeFilter = ""; foreach (GridColumn c in Columns) c.FilterInfoSilent = new ColumnFilterInfo(); ApplyFilterAndSort(); ColumnFilterChanged?.Invoke(this, EventArgs.Empty); }
         public void ClearSorting() { foreach (GridColumn c in Columns) c.SortOrderSilent = ColumnSortOrder.None; ApplyFilterAndSort(); }
-        public void ClearGrouping() { foreach (GridColumn c in Columns) c.GroupIndexSilent = -1; ApplyFilterAndSort(); }
         internal void FilterChanged() { ApplyFilterAndSort(); ColumnFilterChanged?.Invoke(this, EventArgs.Empty); }
 
         /// <summary>Puts the filters (ActiveFilterString, column filters, find text) and the sort order into the row list.</summary>
@@ -842,7 +764,6 @@ namespace DevExpress.XtraGrid.Views.Base
         internal ViewFilter(ColumnView v) { view = v; }
         public string Expression => view.ActiveFilterString;
         public void Clear() => view.ClearColumnsFilter();
-        public void NonColumnFilter(string s) => view.ActiveFilterString = s;
         public bool IsEmpty => string.IsNullOrEmpty(view.ActiveFilterString);
     }
 
@@ -859,17 +780,9 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool ReadOnly { get; set; }
         public DefaultBoolean AllowAddRows { get; set; }
         public DefaultBoolean AllowDeleteRows { get; set; }
-        public bool AllowIncrementalSearch { get; set; }
         public bool CopyToClipboardWithColumnHeaders { get; set; } = true;
         public EditorShowMode EditorShowMode { get; set; }
         public bool AutoPopulateColumns { get; set; } = true;
-        public bool AutoSelectAllInEditor { get; set; } = true;
-        public bool FocusLeaveOnTab { get; set; }
-        public bool ImmediateUpdateRowPosition { get; set; } = true;
-        public bool KeepFocusedRowOnUpdate { get; set; } = true;
-        public bool AllowFixedGroups { get; set; }
-        public DefaultBoolean AllowPartialGroups { get; set; }
-        public bool AutoExpandAllGroups { get; set; }
         public bool SmartVertScrollBar { get; set; } = true;
     }
     public enum EditorShowMode { Default, MouseDown, MouseUp, Click, MouseDownFocused }
@@ -880,13 +793,9 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool AllowFindPanel { get; set; } = true;
         public bool ShowCloseButton { get; set; } = true;
         public bool ClearFindOnClose { get; set; }
-        public bool ShowFindButton { get; set; } = true;
-        public bool ShowClearButton { get; set; } = true;
-        public bool HighlightFindResults { get; set; } = true;
         public string FindNullPrompt { get; set; }
         public int FindDelay { get; set; } = 1000;
         public FindMode FindMode { get; set; }
-        public string FindFilterColumns { get; set; } = "*";
         public FilterCondition Condition { get; set; }
     }
     public enum FindMode { Default, Always, FindClick }
@@ -894,38 +803,15 @@ namespace DevExpress.XtraGrid.Views.Base
 
     public partial class ColumnViewOptionsFilter
     {
-        public bool AllowFilterEditor { get; set; } = true;
-        public bool AllowColumnMRUFilterList { get; set; } = true;
-        public bool AllowMRUFilterList { get; set; } = true;
-        public DefaultBoolean ShowAllTableValuesInFilterPopup { get; set; }
-        public DefaultBoolean ColumnFilterPopupMode { get; set; }
-        public DefaultBoolean DefaultFilterEditorView { get; set; }
-        public int ColumnFilterPopupRowCount { get; set; } = 20;
-        public bool UseNewCustomFilterDialog { get; set; }
-        public bool AllowFilterIncrementalSearch { get; set; } = true;
     }
 
     public partial class GridOptionsPrint
     {
         public bool AutoWidth { get; set; } = true;
-        public bool PrintHeader { get; set; } = true;
-        public bool PrintFooter { get; set; } = true;
-        public bool PrintGroupFooter { get; set; } = true;
-        public bool PrintSelectedRowsOnly { get; set; }
-        public bool ExpandAllDetails { get; set; }
-        public bool PrintDetails { get; set; }
-        public bool UsePrintStyles { get; set; }
-        public bool EnableAppearanceEvenRow { get; set; }
-        public bool PrintHorzLines { get; set; } = true;
-        public bool PrintVertLines { get; set; } = true;
     }
     public partial class GridOptionsClipboard
     {
         public DefaultBoolean CopyColumnHeaders { get; set; }
-        public DefaultBoolean AllowCopy { get; set; }
-        public DefaultBoolean AllowHtmlFormat { get; set; }
-        public DefaultBoolean AllowExcelFormat { get; set; }
-        public DefaultBoolean PasteMode { get; set; }
     }
 
     /// <summary>Turns a criteria string into a DataView row filter (same syntax for the common operators, functions rewritten).</summary>

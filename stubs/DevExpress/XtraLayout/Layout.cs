@@ -65,9 +65,7 @@ namespace DevExpress.XtraLayout
         public SizeConstraintsType SizeConstraintsType { get; set; }
         public Size TextSize { get; set; }
         public Locations TextLocation { get; set; }
-        public TextAlignModeItem TextAlignMode { get; set; }
         public Utils.Padding Padding { get; set; }
-        public Utils.Padding Spacing { get; set; }
         public AppearanceObject AppearanceItemCaption { get; } = new AppearanceObject();
         public LayoutGroup Parent => ParentGroup;
         public virtual string TypeName => "BaseLayoutItem";
@@ -86,7 +84,6 @@ namespace DevExpress.XtraLayout
         public bool ContentVisible { get; set; } = true;
         public ContentAlignment ControlAlignment { get; set; }
         public Size ControlMaxSize { get => MaxSize; set { MaxSize = value; SizeConstraintsType = SizeConstraintsType.Custom; Changed(); } }
-        public Size ControlMinSize { get => MinSize; set { MinSize = value; SizeConstraintsType = SizeConstraintsType.Custom; Changed(); } }
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public override string TypeName => "LayoutControlItem";
     }
@@ -107,7 +104,6 @@ namespace DevExpress.XtraLayout
         public bool Contains(BaseLayoutItem item) => List.Contains(item);
         public int IndexOf(BaseLayoutItem item) => List.IndexOf(item);
         public BaseLayoutItem FindByName(string name) => List.Cast<BaseLayoutItem>().FirstOrDefault(i => i.Name == name);
-        public int ItemCount => Count;
         internal void InnerInsert(int index, BaseLayoutItem item) { List.Insert(index, item); item.ParentGroup = group; }
         protected override void OnRemoveComplete(int index, object value) { var i = (BaseLayoutItem)value; i.ParentGroup = null; foreach (BaseLayoutItem o in List) if (o.RowWith == i) o.RowWith = i.RowWith; }
         protected override void OnClearComplete() => group.Owner?.Arrange();
@@ -121,10 +117,8 @@ namespace DevExpress.XtraLayout
         public LayoutGroupItemCollection Items { get; }
         public bool GroupBordersVisible { get => borders; set { borders = value; Changed(); } }
         public DefaultBoolean EnableIndentsWithoutBorders { get; set; }
-        public bool ExpandButtonVisible { get; set; }
         public bool Expanded { get; set; } = true;
         public LayoutMode LayoutMode { get; set; }
-        public AppearanceObject AppearanceGroup { get; } = new AppearanceObject();
         public override string TypeName => "LayoutGroup";
         public LayoutControlItem AddItem() { var i = new LayoutControlItem(); AddItem(i); return i; }
         public LayoutControlItem AddItem(string text) { var i = new LayoutControlItem { Text = text }; AddItem(i); return i; }
@@ -183,9 +177,11 @@ namespace DevExpress.XtraLayout
         }
     }
 
-    public partial class LayoutControlGroup : LayoutGroup
+    public partial class LayoutControlGroup : LayoutGroup, ISupportInitialize
     {
         public LayoutControlGroup() { }
+        public void BeginInit() => Owner?.BeginUpdate();
+        public void EndInit() => Owner?.EndUpdate();
         public override string TypeName => "LayoutGroup";
     }
 
@@ -223,7 +219,6 @@ namespace DevExpress.XtraLayout
         public LayoutControlGroup AddTabPage() => AddTabPage("");
         public LayoutControlGroup AddTabPage(string text) { var g = new LayoutControlGroup { Text = text }; TabPages.Add(g); return g; }
         public LayoutControlGroup AddTabPage(LayoutControlGroup page) { TabPages.Add(page); return page; }
-        public LayoutControlGroup InsertTabPage(int index, string text) { var g = AddTabPage(text); TabPages.Remove(g); TabPages.InnerInsert(index, g); Owner?.Arrange(); return g; }
     }
     public partial class TabbedGroupPageCollection { internal void InnerInsert(int i, LayoutControlGroup g) { List.Insert(i, g); } }
     public partial class TabbedControlGroup : TabbedGroup { public override string TypeName => "TabbedGroup"; }
@@ -233,16 +228,9 @@ namespace DevExpress.XtraLayout
     {
         public bool ShowPropertyGrid { get; set; }
         public Rectangle? DesignTimeCustomizationFormPositionAndSize { get; set; }
-        public bool ShowLoadButton { get; set; } = true;
-        public bool ShowSaveButton { get; set; } = true;
     }
     public partial class OptionsView
     {
-        public bool UseDefaultDragAndDropRendering { get; set; } = true;
-        public bool AllowHotTrack { get; set; }
-        public bool DrawItemBorders { get; set; }
-        public bool HighlightFocusedItem { get; set; }
-        public bool ShareLookAndFeelWithChildren { get; set; } = true;
     }
     public partial class OptionsItemText { public int TextToControlDistance { get; set; } = 5; public TextAlignModeGroup TextAlignMode { get; set; } }
 
@@ -267,7 +255,6 @@ namespace DevExpress.XtraLayout
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
-        public bool AllowCustomization { get; set; } = true;
         public bool IsModified { get; set; }
         public event PopupMenuShowingEventHandler PopupMenuShowing;
         public event EventHandler Changed;
@@ -288,13 +275,11 @@ namespace DevExpress.XtraLayout
 
         public LayoutControlItem AddItem(string text, Control control) => root.AddItem(text, control);
         public Control GetControlByName(string name) => All(root).OfType<LayoutControlItem>().Select(i => i.Control).FirstOrDefault(c => c != null && c.Name == name);
-        public LayoutControlItem GetItemByControl(Control c) => All(root).OfType<LayoutControlItem>().FirstOrDefault(i => i.Control == c);
         static IEnumerable<BaseLayoutItem> All(LayoutGroup g)
         {
             foreach (BaseLayoutItem i in g.Items) { yield return i; if (i is LayoutGroup sg) foreach (var x in All(sg)) yield return x; }
             if (g is TabbedGroup tg) foreach (LayoutControlGroup p in tg.TabPages) { yield return p; foreach (var x in All(p)) yield return x; }
         }
-        public IEnumerable<BaseLayoutItem> AllItems => All(root);
 
         protected override void OnSizeChanged(EventArgs e) { base.OnSizeChanged(e); Arrange(); }
         protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); Arrange(); if (defaultLayout == null) SetDefaultLayout(); }
@@ -452,7 +437,6 @@ namespace DevExpress.XtraLayout
         byte[] defaultLayout;
         public void RestoreDefaultLayout() { if (defaultLayout != null) using (var ms = new MemoryStream(defaultLayout)) RestoreLayoutFromStream(ms); }
         public void ShowCustomizationForm() { }
-        public void HideCustomizationForm() { }
         public void ShowPrintPreview() => XtraPrinting.ExportHelper.PrintControl(this, true);
         public void Print() => XtraPrinting.ExportHelper.PrintControl(this, false);
     }

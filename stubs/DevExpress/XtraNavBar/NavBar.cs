@@ -10,7 +10,6 @@ namespace DevExpress.XtraNavBar
     {
         public int SmallImageIndex { get; set; } = -1;
         public int LargeImageIndex { get; set; } = -1;
-        public System.Drawing.Image SmallImage { get; set; }
         public System.Drawing.Image LargeImage { get; set; }
     }
     public partial class NavBarItem : Component

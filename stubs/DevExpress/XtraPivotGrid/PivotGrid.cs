@@ -17,7 +17,6 @@ namespace DevExpress.XtraPivotGrid
         public string FieldName { get; set; }
         public string Caption { get; set; }
         public PivotArea Area { get; set; }
-        public int AreaIndex { get; set; } = -1;
         public bool Visible { get; set; } = true;
         public string Name { get; set; }
     }
@@ -37,7 +36,6 @@ namespace DevExpress.XtraPivotGrid
         public object DataSource { get => dataSource; set { dataSource = value; grid.DataSource = value; } }
         public string DataMember { get => grid.DataMember; set => grid.DataMember = value; }
         public PivotGridFieldCollection Fields { get; } = new PivotGridFieldCollection();
-        public void RetrieveFields() { Fields.Clear(); if (dataSource != null) foreach (PropertyDescriptor pd in ListBindingHelper.GetListItemProperties(dataSource)) Fields.Add(pd.Name, PivotArea.FilterArea); }
         public void RefreshData() { grid.DataSource = null; grid.DataSource = dataSource; }
         /// <summary>Writes the order and visibility of the columns.</summary>
         public void SaveLayoutToXml(string path) =>

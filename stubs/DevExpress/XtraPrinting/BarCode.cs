@@ -14,7 +14,6 @@ namespace DevExpress.XtraPrinting.BarCode
 
     public abstract partial class BarCodeGeneratorBase
     {
-        public bool CalcCheckSum { get; set; } = true;
         /// <summary>Bar and space widths in modules, starting with a bar.</summary>
         internal abstract List<int> Pattern(string text);
     }

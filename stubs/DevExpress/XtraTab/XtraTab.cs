@@ -33,9 +33,6 @@ namespace DevExpress.XtraTab
     {
         public AppearanceObject Header { get; } = new AppearanceObject();
         public AppearanceObject HeaderActive { get; } = new AppearanceObject();
-        public AppearanceObject HeaderHotTracked { get; } = new AppearanceObject();
-        public AppearanceObject HeaderDisabled { get; } = new AppearanceObject();
-        public AppearanceObject PageClient { get; } = new AppearanceObject();
     }
 
     public partial class XtraTabControl : TabControl, ISupportInitialize
@@ -47,22 +44,13 @@ namespace DevExpress.XtraTab
         public PageAppearances AppearancePage { get; } = new PageAppearances();
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public TabHeaderLocation HeaderLocation { get => (TabHeaderLocation)(int)Alignment; set => Alignment = (TabAlignment)(int)value; }
-        public TabOrientation HeaderOrientation { get; set; }
-        public DefaultBoolean ShowTabHeader { get; set; }
-        public DefaultBoolean HeaderAutoFill { get; set; }
-        public DefaultBoolean MultiLine2 { get; set; }
         public ClosePageButtonShowMode ClosePageButtonShowMode { get; set; }
-        public TabButtonShowMode HeaderButtonsShowMode { get; set; }
         public object Images { get; set; }
         /// <summary>Space around the pages (TabControl's own Padding is a point).</summary>
         public new System.Windows.Forms.Padding Padding { get; set; }
         public XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
-        public XtraEditors.Controls.BorderStyles BorderStylePage { get; set; }
-        public XtraEditors.Controls.BorderStyles PaintStyleName { get; set; }
         public event TabPageChangedEventHandler SelectedPageChanged;
         public event TabPageChangingEventHandler SelectedPageChanging;
-        public event EventHandler CloseButtonClick;
-        public event EventHandler HeaderButtonClick;
 
         public XtraTabPage SelectedTabPage { get => SelectedTab as XtraTabPage; set { if (value != null && TabPages.Contains(value)) SelectedTab = value; } }
         public int SelectedTabPageIndex { get => SelectedIndex; set => SelectedIndex = value; }
@@ -116,7 +104,6 @@ namespace DevExpress.XtraTab
         protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); prev = SelectedTab as XtraTabPage; }
         public void BeginInit() { }
         public void EndInit() { prev = SelectedTab as XtraTabPage; foreach (var p in all.ToArray()) if (!p.PageVisible) SetPageVisible(p); }
-        public void MakePageVisible(XtraTabPage page) => SelectedTabPage = page;
         internal IEnumerable<XtraTabPage> AllPages => all;
     }
 
@@ -148,7 +135,6 @@ namespace DevExpress.XtraTab
         public XtraEditors.BaseButtonImageOptions ImageOptions { get; } = new XtraEditors.BaseButtonImageOptions();
         public string Tooltip { get; set; }
         public DefaultBoolean ShowCloseButton { get; set; }
-        public int TabPageWidth { get; set; }
         public bool PageVisible { get => pageVisible; set { pageVisible = value; (Parent as XtraTabControl ?? ownerHint)?.SetPageVisible(this); } }
         public bool PageEnabled { get => pageEnabled; set { pageEnabled = value; Enabled = value; } }
         XtraTabControl ownerHint;

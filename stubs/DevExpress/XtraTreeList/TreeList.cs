@@ -45,34 +45,22 @@ namespace DevExpress.XtraTreeList
         public bool AutoWidth { get; set; } = true;
         public bool ShowCheckBoxes { get => checkBoxes; set { checkBoxes = value; Changed?.Invoke(); } }
         public bool ShowIndicator { get; set; } = true;
-        public bool ShowColumns { get; set; } = true;
-        public bool ShowHorzLines { get; set; } = true;
-        public bool ShowVertLines { get; set; } = true;
-        public bool ShowRoot { get; set; } = true;
-        public bool ShowButtons { get; set; } = true;
-        public bool ShowSummaryFooter { get; set; }
-        public bool EnableAppearanceEvenRow { get; set; }
         public bool EnableAppearanceOddRow { get; set; }
     }
     public partial class TreeListOptionsBehavior
     {
         public bool Editable { get; set; } = true;
         public bool ReadOnly { get; set; }
-        public bool AllowRecursiveNodeChecking { get; set; }
-        public bool PopulateServiceColumns { get; set; }
-        public bool EnableFiltering { get; set; }
         public bool AutoPopulateColumns { get; set; } = true;
     }
     public partial class TreeListOptionsDragAndDrop
     {
         public DragNodesMode DragNodesMode { get; set; }
-        public bool AcceptOuterNodes { get; set; }
     }
     public partial class TreeListOptionsSelection
     {
         public bool MultiSelect { get; set; }
         public bool EnableAppearanceFocusedCell { get; set; } = true;
-        public bool EnableAppearanceFocusedRow { get; set; } = true;
     }
 
     /// <summary>A tree of nodes with column values, bound (DataSource, KeyFieldName, ParentFieldName) or filled with AppendNode.</summary>
@@ -115,7 +103,6 @@ namespace DevExpress.XtraTreeList
         public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
         public string KeyFieldName { get; set; } = "ID";
         public string ParentFieldName { get; set; } = "ParentID";
-        public object RootValue { get; set; } = 0;
         public object DataSource { get => dataSource; set { dataSource = value; LoadData(); } }
         public string DataMember { get; set; }
         public event FocusedNodeChangedEventHandler FocusedNodeChanged;
@@ -131,7 +118,6 @@ namespace DevExpress.XtraTreeList
         }
         public TreeListColumn FocusedColumn { get; set; }
         public TreeListNode[] Selection => FocusedNode == null ? new TreeListNode[0] : new[] { FocusedNode };
-        public int AllNodesCount => AllNodes().Count();
         void CheckFocus()
         {
             var now = FocusedNode;
@@ -146,8 +132,6 @@ namespace DevExpress.XtraTreeList
         public new void EndUpdate() { view.EndUpdate(); if (updating > 0) updating--; Refill(); }
         public void BeginUnboundLoad() => BeginUpdate();
         public void EndUnboundLoad() => EndUpdate();
-        public void LockReloadNodes() => updating++;
-        public void UnlockReloadNodes() { if (updating > 0) updating--; Refill(); }
 
         public TreeListNode AppendNode(object nodeData, TreeListNode parentNode)
         {
@@ -159,24 +143,12 @@ namespace DevExpress.XtraTreeList
         public TreeListNode AppendNode(object nodeData, int parentNodeId) => AppendNode(nodeData, FindNodeByID(parentNodeId));
         public TreeListNode AppendNode(object nodeData, TreeListNode parentNode, object tag) { var n = AppendNode(nodeData, parentNode); n.Tag = tag; return n; }
         public void ClearNodes() { Nodes.Clear(); }
-        public void DeleteNode(TreeListNode node) => node?.Remove();
         public IEnumerable<TreeListNode> AllNodes() { foreach (var n in Nodes.All()) yield return n; }
         public TreeListNode FindNodeByID(int id) => AllNodes().FirstOrDefault(n => n.Id == id);
-        public TreeListNode FindNodeByFieldValue(string fieldName, object value)
-        {
-            var c = Columns[fieldName];
-            return AllNodes().FirstOrDefault(n => XtraEditors.Repository.RepositoryItemLookUpEditBase.SameValue(c != null ? n.GetValue(c) : n.GetValue(fieldName), value));
-        }
-        public TreeListNode FindNodeByKeyID(object key) => FindNodeByFieldValue(KeyFieldName, key);
-        public object GetDataRecordByNode(TreeListNode node) => node?.DataRecord;
         public void ExpandAll() { foreach (var n in AllNodes()) n.Expanded = true; }
         public void CollapseAll() { foreach (var n in AllNodes()) n.Expanded = false; }
         public void BestFitColumns() { }
         public void RefreshDataSource() => LoadData();
-        public void PopulateColumns() { }
-        public void CheckAll() { foreach (var n in AllNodes()) n.Checked = true; }
-        public void UncheckAll() { foreach (var n in AllNodes()) n.Checked = false; }
-        public List<TreeListNode> GetAllCheckedNodes() => AllNodes().Where(n => n.Checked).ToList();
         public void SetNodeCheckState(TreeListNode node, CheckState state) { if (node != null) node.CheckState = state; }
         public void SetNodeCheckState(TreeListNode node, CheckState state, bool recursive) { SetNodeCheckState(node, state); if (recursive) foreach (var c in node.Nodes.All()) c.CheckState = state; }
         public void SaveLayoutToXml(string path) { }
@@ -268,7 +240,6 @@ namespace DevExpress.XtraTreeList.Nodes
         public int Count => list.Count;
         public TreeListNode this[int index] => list[index];
         public TreeListNode FirstNode => list.FirstOrDefault();
-        public TreeListNode LastNode => list.LastOrDefault();
         public TreeListNode ParentNode => owner;
         public TreeList TreeList => tree;
         public TreeListNode Add(object[] values) => tree.AppendNode(values, owner);
@@ -302,8 +273,6 @@ namespace DevExpress.XtraTreeList.Nodes
         public bool Selected { get => tree.FocusedNode == this; set { if (value) tree.FocusedNode = this; } }
         public bool Focused => tree.FocusedNode == this;
         public TreeListNode FirstNode => Nodes.FirstNode;
-        public TreeListNode NextNode { get { var o = Owner; int i = o.IndexOf(this); return i + 1 < o.Count ? o[i + 1] : null; } }
-        public TreeListNode PrevNode { get { var o = Owner; int i = o.IndexOf(this); return i > 0 ? o[i - 1] : null; } }
         public bool Expanded { get => expanded; set { expanded = value; if (View != null) { if (value) View.Expand(); else View.Collapse(); } tree.RaiseExpand(this, value); } }
         internal bool ExpandedSilent { set => expanded = value; }
         public void ExpandAll() { Expanded = true; foreach (var n in Nodes) n.ExpandAll(); }
@@ -389,12 +358,8 @@ namespace DevExpress.XtraTreeList.Columns
     {
         public bool AllowEdit { get; set; } = true;
         public bool ReadOnly { get; set; }
-        public bool AllowFocus { get; set; } = true;
         public bool AllowSort { get; set; } = true;
-        public bool AllowMove { get; set; } = true;
-        public bool AllowSize { get; set; } = true;
         public bool FixedWidth { get; set; }
-        public bool ShowInCustomizationForm { get; set; } = true;
     }
     public partial class TreeListColumnCollection : CollectionBase
     {
