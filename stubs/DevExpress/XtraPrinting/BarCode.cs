@@ -61,7 +61,7 @@ namespace DevExpress.XtraPrinting
             var pat = (gen ?? new Code128Generator()).Pattern(text);
             int total = 0; foreach (var x in pat) total += x;
             float textH = showText ? g.MeasureString("0", font).Height : 0;
-            float m = autoModule || module <= 0 ? w / Math.Max(1, total) : Math.Min(module * GraphicsUnitConverter.Dpi(g.PageUnit) / 100f, w / Math.Max(1, total));
+            float m = autoModule || module <= 0 ? w / Math.Max(1, total) : Math.Min(module * GraphicsUnitConverter.UnitsPerInch(g) / 100f, w / Math.Max(1, total));
             float x0 = -total * m / 2, y0 = -h / 2, barH = Math.Max(1, h - textH);
             using (var b = new SolidBrush(fore))
             {
