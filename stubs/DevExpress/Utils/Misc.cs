@@ -1,4 +1,5 @@
-// Stand-in for DevExpress.Utils tool tips, image collections, shortcuts, flyout panels and svg images; LookAndFeel and skins as stored values.
+// Stand-in for DevExpress.Utils tool tips, image collections, shortcuts, flyout panels and svg images (drawn by the Svg package);
+// LookAndFeel and skins as stored values.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -192,7 +193,7 @@ namespace DevExpress.Utils.Win
 
 namespace DevExpress.Utils.Svg
 {
-    /// <summary>An svg image held as its file's bytes. Drawing svg is not done here: Render gives a blank bitmap of the asked size.</summary>
+    /// <summary>An svg image held as its file's bytes; Render draws it through the Svg package.</summary>
     public partial class SvgImage
     {
         public SvgImage() { }
@@ -202,7 +203,11 @@ namespace DevExpress.Utils.Svg
         public double Height { get; set; } = 32;
         public static SvgImage FromFile(string path) { using (var f = File.OpenRead(path)) return new SvgImage(f); }
         public static SvgImage FromStream(Stream stream) => new SvgImage(stream);
-        public Image Render(Size size) => new Bitmap(Math.Max(1, size.Width), Math.Max(1, size.Height));
+        public Image Render(Size size)
+        {
+            var doc = global::Svg.SvgDocument.Open<global::Svg.SvgDocument>(new MemoryStream(Data ?? new byte[0]));
+            return doc.Draw(Math.Max(1, size.Width), Math.Max(1, size.Height));
+        }
         public Image Render(Size size, ISvgPaletteProvider palette, DefaultBoolean a = DefaultBoolean.Default, DefaultBoolean b = DefaultBoolean.Default) => Render(size);
         public static implicit operator SvgImage(byte[] bytes) => bytes == null ? null : new SvgImage(new MemoryStream(bytes));
     }
