@@ -237,6 +237,7 @@ namespace DevExpress.XtraBars
         internal override ToolStripItem CreateView(BarItemLink link, bool inMenu)
         {
             var ed = edit?.CreateEditor() ?? new TextEdit();
+            ed.Name = Name;
             if (edit != null) { ed.Properties.Assign(edit); CopyItems(edit, ed.Properties); }
             ed.Width = EditWidth > 0 ? EditWidth : Width > 0 ? Width : 100;
             ed.EditValue = editValue;
@@ -350,7 +351,7 @@ namespace DevExpress.XtraBars
         public string Caption { get => UserCaption ?? Item.Caption; set => UserCaption = value; }
         public Bar Bar => Owner?.OwnerBar;
         internal Ribbon.RibbonControl Ribbon => Owner?.Ribbon;
-        public BaseEdit ActiveEditor => (Item as BarEditItem)?.ActiveEditor;
+        public BaseEdit ActiveEditor => Item.Views.OfType<ToolStripControlHost>().FirstOrDefault(h => h.Tag == this)?.Control as BaseEdit;
         public void Focus() { }
     }
 
@@ -562,7 +563,8 @@ namespace DevExpress.XtraBars
         public Docking.DockManager DockManager { get; set; }
         public bool AllowQuickCustomization { get; set; } = true;
         public ToolTipController ToolTipController { get; set; }
-        public BarItemLink ActiveEditItemLink => null;
+        /// <summary>The link of the bar editor that has the focus.</summary>
+        public BarItemLink ActiveEditItemLink => Items.OfType<BarEditItem>().SelectMany(i => i.Views.OfType<ToolStripControlHost>()).FirstOrDefault(h => h.Control.ContainsFocus)?.Tag as BarItemLink;
         public bool IsLoading => init > 0;
         public event ItemClickEventHandler ItemClick;
         public event ItemClickEventHandler ItemPress;
