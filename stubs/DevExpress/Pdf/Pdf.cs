@@ -54,11 +54,12 @@ namespace DevExpress.Pdf
 
     public partial class PdfPage
     {
-        internal PdfPage(PdfRectangle media, PdfRectangle crop) { MediaBox = media; CropBox = crop; }
+        internal PdfPage(PdfRectangle media, PdfRectangle crop, int rotate) { MediaBox = media; CropBox = crop; Rotate = LoadedRotate = rotate; }
         public PdfRectangle MediaBox { get; }
         public PdfRectangle CropBox { get; }
-        /// <summary>Page rotation in degrees (kept with the page object; not written to the file).</summary>
+        /// <summary>Page rotation in degrees, written to the file when the document is saved.</summary>
         public int Rotate { get; set; }
+        internal int LoadedRotate;
     }
 
     public partial class PdfDocument
@@ -83,14 +84,56 @@ namespace DevExpress.Pdf
             var d = new PdfDocument();
             using (var doc = UglyToad.PdfPig.PdfDocument.Open(data))
                 foreach (var p in doc.GetPages())
-                    d.Pages.Add(new PdfPage(Rect(p.MediaBox.Bounds), Rect(p.CropBox.Bounds)));
+                    d.Pages.Add(new PdfPage(Rect(p.MediaBox.Bounds), Rect(p.CropBox.Bounds), p.Rotation.Value));
             Document = d;
         }
         static PdfRectangle Rect(UglyToad.PdfPig.Core.PdfRectangle r) => new PdfRectangle(r.Left, r.Bottom, r.Right, r.Top);
         UglyToad.PdfPig.PdfDocument Open() => UglyToad.PdfPig.PdfDocument.Open(bytes ?? throw new InvalidOperationException("No hay documento cargado"));
 
-        public void SaveDocument(string path) { if (bytes != null) File.WriteAllBytes(path, bytes); }
-        public void SaveDocument(Stream stream) { if (bytes != null) stream.Write(bytes, 0, bytes.Length); }
+        public void SaveDocument(string path) { ApplyRotations(); if (bytes != null) File.WriteAllBytes(path, bytes); }
+        public void SaveDocument(Stream stream) { ApplyRotations(); if (bytes != null) stream.Write(bytes, 0, bytes.Length); }
+
+        /// <summary>Writes changed page rotations: the pages are copied into a new file and /Rotate is set in each page object.</summary>
+        void ApplyRotations()
+        {
+            if (bytes == null || Document == null || Document.Pages.All(p => p.Rotate == p.LoadedRotate)) return;
+            var rot = Document.Pages.Select(p => ((p.Rotate % 360) + 360) % 360 / 90 * 90).ToArray();
+            Rebuild((b, d) => { for (int i = 1; i <= d.NumberOfPages; i++) b.AddPage(d, i); });
+            bytes = SetRotations(bytes, rot);
+            Load(bytes);
+        }
+        static byte[] SetRotations(byte[] pdf, int[] rot)
+        {
+            var latin = Encoding.GetEncoding(28591);
+            string s = latin.GetString(pdf);
+            int xref = int.Parse(System.Text.RegularExpressions.Regex.Match(s, @"startxref\s+(\d+)\s+%%EOF\s*$").Groups[1].Value);
+            // object number -> offset, from the xref table
+            var offs = new SortedDictionary<int, int>();
+            var head = System.Text.RegularExpressions.Regex.Match(s.Substring(xref), @"^xref\s+(\d+)\s+(\d+)\s+");
+            int first = int.Parse(head.Groups[1].Value), count = int.Parse(head.Groups[2].Value), at = xref + head.Length;
+            for (int i = 0; i < count; i++) { var e = s.Substring(at + i * 20, 18); if (e[17] == 'n') offs[first + i] = int.Parse(e.Substring(0, 10)); }
+            string trailer = System.Text.RegularExpressions.Regex.Match(s.Substring(xref), @"trailer\s*(<<.*?>>)\s*startxref", System.Text.RegularExpressions.RegexOptions.Singleline).Groups[1].Value;
+            var order = offs.OrderBy(kv => kv.Value).ToList();
+            var body = new Dictionary<int, string>();
+            for (int i = 0; i < order.Count; i++) body[order[i].Key] = s.Substring(order[i].Value, (i + 1 < order.Count ? order[i + 1].Value : xref) - order[i].Value);
+            var pages = body.Values.Select(o => System.Text.RegularExpressions.Regex.Match(o, @"/Type\s*/Pages\b.*?/Kids\s*\[([^\]]*)\]", System.Text.RegularExpressions.RegexOptions.Singleline)).FirstOrDefault(m => m.Success);
+            if (pages == null) return pdf;
+            var kids = System.Text.RegularExpressions.Regex.Matches(pages.Groups[1].Value, @"(\d+)\s+0\s+R").Cast<System.Text.RegularExpressions.Match>().Select(m => int.Parse(m.Groups[1].Value)).ToList();
+            for (int i = 0; i < kids.Count && i < rot.Length; i++)
+            {
+                var o = System.Text.RegularExpressions.Regex.Replace(body[kids[i]], @"/Rotate\s+-?\d+", "");
+                int k = o.IndexOf("<<", StringComparison.Ordinal);
+                body[kids[i]] = o.Substring(0, k + 2) + "/Rotate " + rot[i] + " " + o.Substring(k + 2);
+            }
+            var sb = new StringBuilder(s.Substring(0, order[0].Value));
+            var newOffs = new Dictionary<int, int>();
+            foreach (var kv in order) { newOffs[kv.Key] = sb.Length; sb.Append(body[kv.Key]); }
+            int max = offs.Keys.Max(), newXref = sb.Length;
+            sb.Append("xref\n0 " + (max + 1) + "\n0000000000 65535 f\r\n");
+            for (int n = 1; n <= max; n++) sb.Append(newOffs.TryGetValue(n, out var o2) ? o2.ToString("D10") + " 00000 n\r\n" : "0000000000 65535 f\r\n");
+            sb.Append("trailer\n" + trailer + "\nstartxref\n" + newXref + "\n%%EOF\n");
+            return latin.GetBytes(sb.ToString());
+        }
 
         // ---- text ----
         public string Text { get { using (var doc = Open()) return string.Join(Environment.NewLine, doc.GetPages().Select(p => PageText(p, null, true))); } }
@@ -135,7 +178,7 @@ namespace DevExpress.Pdf
             var words = page.GetWords().Where(w =>
             {
                 var c = w.BoundingBox.Centroid;
-                if (clip && !(c.X >= crop.Left && c.X <= crop.Right && c.Y >= crop.Bottom && c.Y <= crop.Top)) return false;
+                if (clip && page.Rotation.Value == 0 && !(c.X >= crop.Left && c.X <= crop.Right && c.Y >= crop.Bottom && c.Y <= crop.Top)) return false;
                 return area == null || area.Contains(c.X, c.Y);
             }).OrderByDescending(w => w.BoundingBox.Bottom).ToList();
             var lines = new List<List<UglyToad.PdfPig.Content.Word>>();
