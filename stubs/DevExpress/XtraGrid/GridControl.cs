@@ -25,8 +25,21 @@ namespace DevExpress.XtraGrid
                 AllowUserToResizeRows = false, BorderStyle = System.Windows.Forms.BorderStyle.None
             };
             Controls.Add(Grid);
+            FindBox = new TextBox { Dock = DockStyle.Fill };
+            FindPanel = new Panel { Dock = DockStyle.Top, Height = 26, Visible = false, Padding = new Padding(4, 3, 4, 3) };
+            FindPanel.Controls.Add(FindBox);
+            FindPanel.Controls.Add(new Label { Text = "Buscar:", Dock = DockStyle.Left, Width = 52, TextAlign = ContentAlignment.MiddleLeft });
+            FindBox.TextChanged += (s, e) => (mainView as ColumnView)?.FindBoxChanged(FindBox.Text);
+            Footer = new Panel { Dock = DockStyle.Bottom, Height = 22, Visible = false, BackColor = SystemColors.Control };
+            Footer.Paint += (s, e) => (mainView as Views.Grid.GridView)?.PaintFooter(e.Graphics);
+            Footer.MouseUp += (s, e) => { if (e.Button == MouseButtons.Right) (mainView as Views.Grid.GridView)?.FooterMenu(e.Location); };
+            Grid.Paint += (s, e) => { if (Footer.Visible) Footer.Invalidate(); };
+            Controls.Add(FindPanel);
+            Controls.Add(Footer);
             Size = new Size(400, 200);
         }
+        internal readonly Panel FindPanel, Footer;
+        internal readonly TextBox FindBox;
 
         public object DataSource { get => dataSource; set { dataSource = value; DataSourceChanged?.Invoke(this, EventArgs.Empty); Rebind(); } }
         public string DataMember { get => dataMember; set { dataMember = value ?? ""; Rebind(); } }

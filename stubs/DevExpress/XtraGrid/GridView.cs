@@ -58,7 +58,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         bool showIndicator = true, colAuto = true, showColumnHeaders = true;
         NewItemRowPosition newItemRow;
         public bool ShowGroupPanel { get; set; } = true;
-        public bool ShowFooter { get; set; }
+        bool showFooter;
+        public bool ShowFooter { get => showFooter; set { showFooter = value; Changed?.Invoke(); } }
         public bool ColumnAutoWidth { get => colAuto; set { colAuto = value; Changed?.Invoke(); } }
         public bool ShowAutoFilterRow { get; set; }
         public bool ShowIndicator { get => showIndicator; set { showIndicator = value; Changed?.Invoke(); } }
@@ -190,10 +191,14 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public GridView()
         {
-            OptionsView.Changed = ApplyOptionsSafe; OptionsSelection.Changed = ApplyOptionsSafe;
+            OptionsView.Changed = ApplyOptionsSafe; OptionsSelection.Changed = ApplyOptionsSafe; OptionsFind.Changed = ApplyOptionsSafe;
         }
         public GridView(GridControl grid) : this() { GridControl = grid; }
-        void ApplyOptionsSafe() { if (Grid != null && Grid.DataSource != null) { ApplyOptions(); BuildGridColumns(); } }
+        void ApplyOptionsSafe()
+        {
+            if (GridControl != null) { GridControl.FindPanel.Visible = OptionsFind.AlwaysVisible; GridControl.Footer.Visible = OptionsView.ShowFooter; GridControl.Footer.Invalidate(); }
+            if (Grid != null && Grid.DataSource != null) { ApplyOptions(); BuildGridColumns(); }
+        }
         public GridViewAppearances Appearance { get; } = new GridViewAppearances();
         public GridOptionsView OptionsView { get; } = new GridOptionsView();
         public GridOptionsSelection OptionsSelection { get; } = new GridOptionsSelection();
@@ -236,6 +241,44 @@ namespace DevExpress.XtraGrid.Views.Grid
             Appearance.Row.ApplyToStyle(g.DefaultCellStyle);
             Appearance.HeaderPanel.ApplyToStyle(g.ColumnHeadersDefaultCellStyle);
             if (OptionsView.EnableAppearanceOddRow) Appearance.OddRow.ApplyToStyle(g.AlternatingRowsDefaultCellStyle);
+            GridControl.FindPanel.Visible = OptionsFind.AlwaysVisible;
+            GridControl.Footer.Visible = OptionsView.ShowFooter;
+        }
+
+        /// <summary>The footer: each column's summary under the column.</summary>
+        internal void PaintFooter(Graphics g)
+        {
+            var grid = Grid; if (grid == null) return;
+            foreach (DataGridViewColumn dc in grid.Columns)
+            {
+                if (!(dc.Tag is GridColumn c) || !dc.Visible || c.Summary.Count == 0) continue;
+                var r = grid.GetColumnDisplayRectangle(dc.Index, true); if (r.Width <= 0) continue;
+                var texts = c.Summary.Cast<GridColumnSummaryItem>().Where(i => i.SummaryType != Data.SummaryItemType.None).Select(i => i.GetDisplayText(i.SummaryValue, false));
+                TextRenderer.DrawText(g, string.Join("  ", texts), grid.Font, new Rectangle(r.X + 2, 0, r.Width - 4, GridControl.Footer.Height), SystemColors.ControlText, TextFormatFlags.VerticalCenter | TextFormatFlags.Right | TextFormatFlags.EndEllipsis);
+            }
+        }
+        /// <summary>The footer's menu: which summary a column shows (raises GridMenuItemClick for the chosen one).</summary>
+        internal void FooterMenu(Point p)
+        {
+            var grid = Grid; if (grid == null) return;
+            GridColumn col = null;
+            foreach (DataGridViewColumn dc in grid.Columns) { var r = grid.GetColumnDisplayRectangle(dc.Index, true); if (p.X >= r.Left && p.X < r.Right) col = dc.Tag as GridColumn; }
+            if (col == null) return;
+            var menu = new ContextMenuStrip();
+            foreach (var t in new[] { (Data.SummaryItemType.Sum, "Suma", "SUM={0:0.##}"), (Data.SummaryItemType.Min, "Mínimo", "MIN={0}"), (Data.SummaryItemType.Max, "Máximo", "MAX={0}"), (Data.SummaryItemType.Count, "Recuento", "{0}"), (Data.SummaryItemType.Average, "Media", "AVG={0:0.##}"), (Data.SummaryItemType.None, "Ninguno", "") })
+            {
+                var (type, caption, format) = t;
+                var mi = new ToolStripMenuItem(caption) { Checked = col.SummaryItem.SummaryType == type };
+                mi.Click += (s, e) =>
+                {
+                    var a = new GridMenuItemClickEventArgs(col, type, format, null) { MenuType = GridMenuType.Summary };
+                    col.SummaryItem.SummaryType = type; col.SummaryItem.DisplayFormat = format;
+                    RaiseGridMenuItemClick(a);
+                    GridControl.Footer.Invalidate();
+                };
+                menu.Items.Add(mi);
+            }
+            menu.Show(GridControl.Footer, p);
         }
 
         internal override void FormatCell(int rowHandle, GridColumn column, DataGridViewCellStyle style)

@@ -502,7 +502,12 @@ namespace DevExpress.XtraGrid.Views.Base
         // ---- filter and sort ----
         public string ActiveFilterString { get => activeFilter; set { activeFilter = value ?? ""; ApplyFilterAndSort(); ColumnFilterChanged?.Invoke(this, EventArgs.Empty); } }
         public string FindFilterText { get => findText; set => ApplyFindFilter(value); }
-        public void ApplyFindFilter(string text) { findText = text ?? ""; ApplyFilterAndSort(); }
+        public void ApplyFindFilter(string text)
+        {
+            findText = text ?? ""; ApplyFilterAndSort();
+            var box = GridControl?.FindBox; if (box != null && box.Text != findText) { box.Text = findText; }
+        }
+        internal void FindBoxChanged(string text) { if (text != findText) ApplyFindFilter(text); }
         public void ClearColumnsFilter() { activeFilter = ""; foreach (GridColumn c in Columns) c.FilterInfoSilent = new ColumnFilterInfo(); ApplyFilterAndSort(); ColumnFilterChanged?.Invoke(this, EventArgs.Empty); }
         public void ClearSorting() { foreach (GridColumn c in Columns) c.SortOrderSilent = ColumnSortOrder.None; ApplyFilterAndSort(); }
         internal void FilterChanged() { ApplyFilterAndSort(); ColumnFilterChanged?.Invoke(this, EventArgs.Empty); }
@@ -789,7 +794,9 @@ namespace DevExpress.XtraGrid.Views.Base
 
     public partial class ColumnViewOptionsFind
     {
-        public bool AlwaysVisible { get; set; }
+        internal Action Changed;
+        bool alwaysVisible;
+        public bool AlwaysVisible { get => alwaysVisible; set { alwaysVisible = value; Changed?.Invoke(); } }
         public bool AllowFindPanel { get; set; } = true;
         public bool ShowCloseButton { get; set; } = true;
         public bool ClearFindOnClose { get; set; }
