@@ -208,6 +208,12 @@ namespace DevExpress.XtraTabbedMdi
                 tabs.TabPages.Clear();
                 foreach (var p in Pages) { var t = new TabPage(p.Text) { Tag = p }; tabs.TabPages.Add(t); if (p.MdiChild == parent?.ActiveMdiChild) tabs.SelectedTab = t; }
                 tabs.Visible = Pages.Count > 0;
+                // under the other top-docked bars (ribbon, menus): in front of the frontmost of them
+                if (parent != null && tabs.Parent == parent)
+                {
+                    int front = parent.Controls.Cast<Control>().Where(c => c != tabs && c.Dock == DockStyle.Top && c.Visible).Select(c => parent.Controls.GetChildIndex(c)).DefaultIfEmpty(-1).Min();
+                    if (front >= 0 && parent.Controls.GetChildIndex(tabs) > front) parent.Controls.SetChildIndex(tabs, front);
+                }
             }
             finally { syncing = false; }
         }

@@ -109,8 +109,8 @@ namespace DevExpress.XtraBars.Ribbon
             Controls.Add(tabs);
             Pages = new RibbonPageCollection { Ribbon = this };
             PageCategories = new RibbonPageCategoryCollection { Ribbon = this };
-            Items = new RibbonBarItems(this);
             Manager = new RibbonBarManager(this);
+            Items = new RibbonBarItems(this);
             tabs.SelectedIndexChanged += (s, e) => SelectedPageChanged?.Invoke(this, EventArgs.Empty);
         }
         public RibbonPageCollection Pages { get; }
@@ -203,7 +203,7 @@ namespace DevExpress.XtraBars.Ribbon
     public partial class RibbonBarItems : BarManagerItemsCollection
     {
         readonly RibbonControl ribbon;
-        internal RibbonBarItems(RibbonControl r) { ribbon = r; }
+        internal RibbonBarItems(RibbonControl r) { ribbon = r; Manager = r.Manager; }
         public BarButtonItem CreateButton(string caption) { var b = new BarButtonItem { Caption = caption, Id = ribbon.Manager.GetNewItemId() }; Add(b); return b; }
     }
 
