@@ -25,8 +25,21 @@ namespace DevExpress.XtraGrid
                 AllowUserToResizeRows = false, BorderStyle = System.Windows.Forms.BorderStyle.None
             };
             Controls.Add(Grid);
+            FindBox = new TextBox { Dock = DockStyle.Fill };
+            FindPanel = new Panel { Dock = DockStyle.Top, Height = 26, Visible = false, Padding = new Padding(4, 3, 4, 3) };
+            FindPanel.Controls.Add(FindBox);
+            FindPanel.Controls.Add(new Label { Text = "Buscar:", Dock = DockStyle.Left, Width = 52, TextAlign = ContentAlignment.MiddleLeft });
+            FindBox.TextChanged += (s, e) => (mainView as ColumnView)?.FindBoxChanged(FindBox.Text);
+            Footer = new Panel { Dock = DockStyle.Bottom, Height = 22, Visible = false, BackColor = SystemColors.Control };
+            Footer.Paint += (s, e) => (mainView as Views.Grid.GridView)?.PaintFooter(e.Graphics);
+            Footer.MouseUp += (s, e) => { if (e.Button == MouseButtons.Right) (mainView as Views.Grid.GridView)?.FooterMenu(e.Location); };
+            Grid.Paint += (s, e) => { if (Footer.Visible) Footer.Invalidate(); };
+            Controls.Add(FindPanel);
+            Controls.Add(Footer);
             Size = new Size(400, 200);
         }
+        internal readonly Panel FindPanel, Footer;
+        internal readonly TextBox FindBox;
 
         public object DataSource { get => dataSource; set { dataSource = value; DataSourceChanged?.Invoke(this, EventArgs.Empty); Rebind(); } }
         public string DataMember { get => dataMember; set { dataMember = value ?? ""; Rebind(); } }
@@ -50,13 +63,10 @@ namespace DevExpress.XtraGrid
         public ViewRepositoryCollection Views => ViewCollection;
         public GridLevelNode LevelTree { get; } = new GridLevelNode();
         public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
-        public PersistentRepository ExternalRepository { get; set; }
-        public XtraBars.BarManager MenuManager { get; set; }
+        public Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public Utils.ToolTipController ToolTipController { get; set; }
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public bool UseEmbeddedNavigator { get; set; }
-        public bool ShowOnlyPredefinedDetails { get; set; }
-        public bool UseDisabledStatePainter { get; set; } = true;
         public ControlNavigator EmbeddedNavigator { get; } = new ControlNavigator();
         public bool IsLoading => init > 0;
         public bool IsPrintingAvailable => true;
@@ -72,7 +82,6 @@ namespace DevExpress.XtraGrid
         public void EndUpdate() => Grid.ResumeLayout();
 
         public void ShowPrintPreview() => mainView?.ShowPrintPreview();
-        public void ShowRibbonPrintPreview() => ShowPrintPreview();
         public void Print() => mainView?.Print();
         public void ExportToXls(string path) => mainView?.ExportToXls(path);
         public void ExportToXlsx(string path) => mainView?.ExportToXlsx(path);
@@ -85,7 +94,6 @@ namespace DevExpress.XtraGrid
     public partial class ControlNavigator
     {
         public ControlNavigatorButtons Buttons { get; } = new ControlNavigatorButtons();
-        public bool TextStringVisible { get; set; }
     }
     public partial class ControlNavigatorButtons
     {
@@ -93,7 +101,6 @@ namespace DevExpress.XtraGrid
         public NavigatorButton Remove { get; } = new NavigatorButton();
         public NavigatorButton Edit { get; } = new NavigatorButton();
         public NavigatorButton EndEdit { get; } = new NavigatorButton();
-        public NavigatorButton CancelEdit { get; } = new NavigatorButton();
     }
     public partial class NavigatorButton { public bool Visible { get; set; } = true; public bool Enabled { get; set; } = true; }
 

@@ -65,9 +65,7 @@ namespace DevExpress.XtraLayout
         public SizeConstraintsType SizeConstraintsType { get; set; }
         public Size TextSize { get; set; }
         public Locations TextLocation { get; set; }
-        public TextAlignModeItem TextAlignMode { get; set; }
         public Utils.Padding Padding { get; set; }
-        public Utils.Padding Spacing { get; set; }
         public AppearanceObject AppearanceItemCaption { get; } = new AppearanceObject();
         public LayoutGroup Parent => ParentGroup;
         public virtual string TypeName => "BaseLayoutItem";
@@ -84,8 +82,8 @@ namespace DevExpress.XtraLayout
         public LayoutControlItem(LayoutControl layout, Control control) { Control = control; }
         public Control Control { get => control; set { control = value; Changed(); } }
         public bool ContentVisible { get; set; } = true;
+        public ContentAlignment ControlAlignment { get; set; }
         public Size ControlMaxSize { get => MaxSize; set { MaxSize = value; SizeConstraintsType = SizeConstraintsType.Custom; Changed(); } }
-        public Size ControlMinSize { get => MinSize; set { MinSize = value; SizeConstraintsType = SizeConstraintsType.Custom; Changed(); } }
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public override string TypeName => "LayoutControlItem";
     }
@@ -106,7 +104,6 @@ namespace DevExpress.XtraLayout
         public bool Contains(BaseLayoutItem item) => List.Contains(item);
         public int IndexOf(BaseLayoutItem item) => List.IndexOf(item);
         public BaseLayoutItem FindByName(string name) => List.Cast<BaseLayoutItem>().FirstOrDefault(i => i.Name == name);
-        public int ItemCount => Count;
         internal void InnerInsert(int index, BaseLayoutItem item) { List.Insert(index, item); item.ParentGroup = group; }
         protected override void OnRemoveComplete(int index, object value) { var i = (BaseLayoutItem)value; i.ParentGroup = null; foreach (BaseLayoutItem o in List) if (o.RowWith == i) o.RowWith = i.RowWith; }
         protected override void OnClearComplete() => group.Owner?.Arrange();
@@ -120,10 +117,8 @@ namespace DevExpress.XtraLayout
         public LayoutGroupItemCollection Items { get; }
         public bool GroupBordersVisible { get => borders; set { borders = value; Changed(); } }
         public DefaultBoolean EnableIndentsWithoutBorders { get; set; }
-        public bool ExpandButtonVisible { get; set; }
         public bool Expanded { get; set; } = true;
         public LayoutMode LayoutMode { get; set; }
-        public AppearanceObject AppearanceGroup { get; } = new AppearanceObject();
         public override string TypeName => "LayoutGroup";
         public LayoutControlItem AddItem() { var i = new LayoutControlItem(); AddItem(i); return i; }
         public LayoutControlItem AddItem(string text) { var i = new LayoutControlItem { Text = text }; AddItem(i); return i; }
@@ -152,11 +147,15 @@ namespace DevExpress.XtraLayout
         int RowStart(int i) { while (i > 0 && Items[i].RowWith == Items[i - 1]) i--; return i; }
         public LayoutControlGroup AddGroup() => AddGroup("");
         public LayoutControlGroup AddGroup(string text) { var g = new LayoutControlGroup { Text = text }; AddItem(g); return g; }
+        public LayoutControlGroup AddGroup(LayoutControlGroup group) { AddItem(group); return group; }
         public LayoutControlGroup AddGroup(string text, BaseLayoutItem baseItem, InsertType type) { var g = new LayoutControlGroup { Text = text }; AddItem(g, baseItem, type); return g; }
         public TabbedControlGroup AddTabbedGroup() { var g = new TabbedControlGroup(); AddItem(g); return g; }
+        public TabbedControlGroup AddTabbedGroup(TabbedControlGroup group) { AddItem(group); return group; }
         public TabbedControlGroup AddTabbedGroup(BaseLayoutItem baseItem, InsertType type) { var g = new TabbedControlGroup(); AddItem(g, baseItem, type); return g; }
         public void Remove(BaseLayoutItem item) => Items.Remove(item);
+        public void RemoveAt(int index) => Items.Remove(Items[index]);
         public void Clear() => Items.Clear();
+        public Size CellSize { get; set; }
         public void BeginUpdate() { Owner?.BeginUpdate(); }
         public void EndUpdate() { Owner?.EndUpdate(); }
         public void BestFit() => Owner?.Arrange();
@@ -178,9 +177,11 @@ namespace DevExpress.XtraLayout
         }
     }
 
-    public partial class LayoutControlGroup : LayoutGroup
+    public partial class LayoutControlGroup : LayoutGroup, ISupportInitialize
     {
         public LayoutControlGroup() { }
+        public void BeginInit() => Owner?.BeginUpdate();
+        public void EndInit() => Owner?.EndUpdate();
         public override string TypeName => "LayoutGroup";
     }
 
@@ -217,7 +218,7 @@ namespace DevExpress.XtraLayout
         internal void RaiseSelected(LayoutGroup prev, LayoutGroup now) => SelectedPageChanged?.Invoke(this, new LayoutTabPageChangedEventArgs(prev, now));
         public LayoutControlGroup AddTabPage() => AddTabPage("");
         public LayoutControlGroup AddTabPage(string text) { var g = new LayoutControlGroup { Text = text }; TabPages.Add(g); return g; }
-        public LayoutControlGroup InsertTabPage(int index, string text) { var g = AddTabPage(text); TabPages.Remove(g); TabPages.InnerInsert(index, g); Owner?.Arrange(); return g; }
+        public LayoutControlGroup AddTabPage(LayoutControlGroup page) { TabPages.Add(page); return page; }
     }
     public partial class TabbedGroupPageCollection { internal void InnerInsert(int i, LayoutControlGroup g) { List.Insert(i, g); } }
     public partial class TabbedControlGroup : TabbedGroup { public override string TypeName => "TabbedGroup"; }
@@ -226,17 +227,10 @@ namespace DevExpress.XtraLayout
     public partial class OptionsCustomizationForm
     {
         public bool ShowPropertyGrid { get; set; }
-        public Rectangle DesignTimeCustomizationFormPositionAndSize { get; set; }
-        public bool ShowLoadButton { get; set; } = true;
-        public bool ShowSaveButton { get; set; } = true;
+        public Rectangle? DesignTimeCustomizationFormPositionAndSize { get; set; }
     }
     public partial class OptionsView
     {
-        public bool UseDefaultDragAndDropRendering { get; set; } = true;
-        public bool AllowHotTrack { get; set; }
-        public bool DrawItemBorders { get; set; }
-        public bool HighlightFocusedItem { get; set; }
-        public bool ShareLookAndFeelWithChildren { get; set; } = true;
     }
     public partial class OptionsItemText { public int TextToControlDistance { get; set; } = 5; public TextAlignModeGroup TextAlignMode { get; set; } }
 
@@ -260,8 +254,7 @@ namespace DevExpress.XtraLayout
         public OptionsItemText OptionsItemText { get; } = new OptionsItemText();
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel(null);
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public XtraBars.BarManager MenuManager { get; set; }
-        public bool AllowCustomization { get; set; } = true;
+        public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public bool IsModified { get; set; }
         public event PopupMenuShowingEventHandler PopupMenuShowing;
         public event EventHandler Changed;
@@ -281,13 +274,12 @@ namespace DevExpress.XtraLayout
         public void BestFit() => Arrange();
 
         public LayoutControlItem AddItem(string text, Control control) => root.AddItem(text, control);
-        public LayoutControlItem GetItemByControl(Control c) => All(root).OfType<LayoutControlItem>().FirstOrDefault(i => i.Control == c);
+        public Control GetControlByName(string name) => All(root).OfType<LayoutControlItem>().Select(i => i.Control).FirstOrDefault(c => c != null && c.Name == name);
         static IEnumerable<BaseLayoutItem> All(LayoutGroup g)
         {
             foreach (BaseLayoutItem i in g.Items) { yield return i; if (i is LayoutGroup sg) foreach (var x in All(sg)) yield return x; }
             if (g is TabbedGroup tg) foreach (LayoutControlGroup p in tg.TabPages) { yield return p; foreach (var x in All(p)) yield return x; }
         }
-        public IEnumerable<BaseLayoutItem> AllItems => All(root);
 
         protected override void OnSizeChanged(EventArgs e) { base.OnSizeChanged(e); Arrange(); }
         protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); Arrange(); if (defaultLayout == null) SetDefaultLayout(); }
@@ -324,6 +316,21 @@ namespace DevExpress.XtraLayout
 
         int ArrangeGroup(LayoutGroup g, Control host, Rectangle area, HashSet<Control> shown)
         {
+            if (g.LayoutMode == LayoutMode.Flow)
+            {
+                // Flow: items of CellSize (or their own size) left to right, wrapping at the right edge.
+                int fx = area.X + Gap, fy = area.Y + Gap, lineH = 0;
+                foreach (BaseLayoutItem it in g.Items)
+                {
+                    if (!it.Visible) continue;
+                    var cs = !g.CellSize.IsEmpty ? g.CellSize : !it.MaxSize.IsEmpty ? it.MaxSize : new Size(120, RowMin);
+                    if (fx + cs.Width > area.Right && fx > area.X + Gap) { fx = area.X + Gap; fy += lineH + Gap; lineH = 0; }
+                    int ih = ArrangeItem(it, host, new Rectangle(fx, fy, cs.Width, 0), 0, shown);
+                    if (it is LayoutControlItem li && li.Control != null && !g.CellSize.IsEmpty) { li.Control.Height = cs.Height; ih = cs.Height; }
+                    lineH = Math.Max(lineH, ih); fx += cs.Width + Gap;
+                }
+                return fy + lineH + Gap - area.Y;
+            }
             int y = area.Y + Gap;
             int labelW = 0;
             foreach (var it in g.Items.Cast<BaseLayoutItem>().OfType<LayoutControlItem>()) if (it.Visible && it.TextVisible && it.Text != "")
@@ -430,7 +437,6 @@ namespace DevExpress.XtraLayout
         byte[] defaultLayout;
         public void RestoreDefaultLayout() { if (defaultLayout != null) using (var ms = new MemoryStream(defaultLayout)) RestoreLayoutFromStream(ms); }
         public void ShowCustomizationForm() { }
-        public void HideCustomizationForm() { }
         public void ShowPrintPreview() => XtraPrinting.ExportHelper.PrintControl(this, true);
         public void Print() => XtraPrinting.ExportHelper.PrintControl(this, false);
     }
