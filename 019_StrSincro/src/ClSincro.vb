@@ -208,7 +208,7 @@ Public Class ClSincro
             Exit Function
         End If
     End Function
-    Public Function EjecutarPlantilla(ByRef BBDD_Definicion As SW.__DB, ByRef BBDD_Origen As SW.__DB, Plantilla As String, Condicion As String, Optional VarMensaje As String = "", Optional ByRef RespMensaje As String = "") As Boolean
+    Public Function EjecutarPlantilla(ByRef BBDD_Definicion As SW.__DB, ByRef BBDD_Origen As SW.__DB, Plantilla As String, Optional Condicion As String = "", Optional VarMensaje As String = "", Optional ByRef RespMensaje As String = "") As Boolean
         Try
             If BBDD_Definicion Is Nothing Then LeerConfiguracion(BBDD_Definicion)
             If BBDD_Definicion.Conectar Then
