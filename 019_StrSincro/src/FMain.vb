@@ -60,10 +60,6 @@ Public Class FMain
 
     Private Function Grabar() As Boolean
         If _dsCab Is Nothing Then Return False
-        For Each g As DataGridView In {GCabecera, GSecciones, GObjetos}
-            g.EndEdit()
-            If g.DataSource IsNot Nothing Then BindingContext(g.DataSource).EndCurrentEdit()   ' the row being edited too
-        Next
         Return StrDb.DataGr_GrabaCambios(GCabecera, _dsCab) And StrDb.DataGr_GrabaCambios(GSecciones, _dsSecc) And StrDb.DataGr_GrabaCambios(GObjetos, _dsObj)
     End Function
 

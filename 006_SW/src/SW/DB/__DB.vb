@@ -85,7 +85,10 @@ Namespace SW
         ''' <summary>Writes back the edits made in a grid filled by DataGr_RellenaLista.</summary>
         Public Function DataGr_GrabaCambios(grid As DataGridView, ds As DataSet, Optional pedirConfirmacion As Boolean = False) As Boolean
             If ds Is Nothing Then Return False
-            If grid IsNot Nothing Then grid.EndEdit()
+            If grid IsNot Nothing Then
+                grid.EndEdit()
+                If grid.DataSource IsNot Nothing AndAlso grid.BindingContext IsNot Nothing Then grid.BindingContext(grid.DataSource, grid.DataMember).EndCurrentEdit()   ' the row being edited too
+            End If
             Dim adaptador As IDbDataAdapter = Nothing
             If Not _adaptadores.TryGetValue(ds, adaptador) Then Return False
             Return DataSetAplicarCambios(ds, adaptador, pedirConfirmacion)
