@@ -6,7 +6,7 @@ Imports DorraLor.DX_Funciones
 Imports StrExtensiones.Extensiones
 Imports StrLib.LIB_Funciones
 Imports NorsaNia
-Imports StrSincro.ModSubs
+Imports StrSincro.ClSincro
 
 Partial Public Class __Core
   Partial Class __Empresa
@@ -235,6 +235,76 @@ Partial Public Class __Core
           Return 0
         End Try
 
+      End Function
+
+      ''' <summary>
+      ''' A plant (supplier centre) is homologated while its homologation is in process, or when it
+      ''' has a homologation date and its expiry, if any, has not passed. Without a centre there is
+      ''' nothing to check. A refusal is shown to the operator.
+      ''' </summary>
+      Public Function EstaHomologado(tipo As String, tercero As String, centro As String) As Boolean
+        If centro = "" Then Return True
+        Dim dr As DataRow = _DB.DimeDataRow("SELECT FechaHomologacion,FechaCadHomologacion,HomologacionEnProceso FROM " & Tabla & " WHERE " & DimeCondicionCentro(tipo, tercero, centro))
+        If dr Is Nothing Then
+          _core.Utilidades.W_Ko("Centro no encontrado: " & tercero & " " & centro)
+          Return False
+        End If
+        If _DB.A_Boolean(dr("HomologacionEnProceso")) Then Return True
+        If IsDate(dr("FechaHomologacion")) AndAlso (Not IsDate(dr("FechaCadHomologacion")) OrElse CDate(dr("FechaCadHomologacion")) >= _core.Fecha.Date) Then Return True
+        _core.Utilidades.W_Ko("Centro no homologado: " & tercero & " " & centro)
+        Return False
+      End Function
+
+      ''' <summary>
+      ''' With "Sólo artículos asociados al centro" the article must be among the centre's articles
+      ''' (TB_DESCRIP_ARTICULOS2), and with "Sólo artículos con fecha de homologación" that row must
+      ''' carry a homologation date. Otherwise every article is accepted.
+      ''' </summary>
+      Public Function EstaHomologadoArticulo(tipo As String, tercero As String, centro As String, codArticulo As String) As Boolean
+        If centro = "" Then Return True
+        Dim dr As DataRow = _DB.DimeDataRow("SELECT HomologacionArtCentro,HomologacionArtFecha FROM " & Tabla & " WHERE " & DimeCondicionCentro(tipo, tercero, centro))
+        If dr Is Nothing Then Return False
+        Dim soloAsociados As Boolean = _DB.A_Boolean(dr("HomologacionArtCentro"))
+        Dim soloConFecha As Boolean = _DB.A_Boolean(dr("HomologacionArtFecha"))
+        If Not soloAsociados AndAlso Not soloConFecha Then Return True
+        Dim art As DataRow = _DB.DimeDataRow("SELECT FechaHomologacion FROM TB_DESCRIP_ARTICULOS2 WHERE COD_TERCERO=" & SQL_EntreComillas(tercero, "'") &
+                                             " AND COD_CENTRO=" & SQL_EntreComillas(centro, "'") & " AND COD_ARTICULO=" & SQL_EntreComillas(codArticulo, "'"))
+        If art Is Nothing Then Return False
+        Return Not soloConFecha OrElse IsDate(art("FechaHomologacion"))
+      End Function
+
+      ''' <summary>
+      ''' Picks a centre of the third party (or of any of a ";" list): the chosen code goes into the
+      ''' box and comes back; tipoTercero, when empty, receives the centre's type. tipoBasico limits
+      ''' the types to clients' or suppliers'; omitirAnulados leaves out annulled centres.
+      ''' </summary>
+      Public Function WinPantallaSeleccionarCentro(casilla As Control, codTercero As String, ByRef tipoTercero As String,
+                                                   Optional tipoBasico As __Terceros.tiposBasicos = __Terceros.tiposBasicos.Todos,
+                                                   Optional omitirAnulados As Boolean = True, Optional multiseleccion As Boolean = False,
+                                                   Optional campos As String = "C.COD_CENTRO,C.COD_TIPO,C.NOMBRE,C.DIRECCION,C.POBLACION") As String
+        Try
+          Dim terceros As New List(Of String)
+          For Each t In codTercero.Split(";"c)
+            If t.Trim <> "" Then terceros.Add(SQL_EntreComillas(t.Trim, "'"))
+          Next
+          Dim sql As String = "SELECT " & campos & " FROM " & Tabla & " C WHERE 1=1"
+          If terceros.Count > 0 Then sql &= " AND C.COD_TERCERO IN (" & String.Join(",", terceros) & ")"
+          If tipoTercero <> "" Then sql &= " AND C.COD_TIPO=" & SQL_EntreComillas(tipoTercero, "'")
+          Select Case tipoBasico
+            Case __Terceros.tiposBasicos.Cliente : sql &= " AND C.COD_TIPO IN (SELECT COD_TIPO_TERCERO FROM TB_TIPOS_TERCERO WHERE TIPO='C')"
+            Case __Terceros.tiposBasicos.Proveedor : sql &= " AND C.COD_TIPO IN (SELECT COD_TIPO_TERCERO FROM TB_TIPOS_TERCERO WHERE TIPO='P')"
+          End Select
+          If omitirAnulados Then sql &= " AND C.FechaAnulacion IS NULL"
+          sql &= " ORDER BY C.COD_CENTRO"
+          Dim codigo As String = _core.Utilidades.Seleccionar(casilla, sql, "Seleccione centro", multiseleccion)
+          If codigo <> "" AndAlso tipoTercero = "" AndAlso Not multiseleccion AndAlso terceros.Count = 1 Then
+            tipoTercero = _DB.DimeValorCampo("SELECT COD_TIPO FROM " & Tabla & " WHERE COD_TERCERO=" & terceros(0) & " AND COD_CENTRO=" & SQL_EntreComillas(codigo, "'"))
+          End If
+          Return codigo
+        Catch ex As Exception
+          Util.MostrarError(ex, "")
+          Return ""
+        End Try
       End Function
 
       Public Function DimeCondicionCentro(ByVal tipo As String, ByVal tercero As String, ByVal centro As String,
@@ -530,7 +600,7 @@ Partial Public Class __Core
       Public Function DimeTercero(idContrato As Integer, Optional ByRef respTipoTercero As String = "", Optional ByRef respCodCentro As String = "") As String
         ' The values come back in the order CodTercero, CodCentro, TipoTercero, so index 1 is the
         ' centre and index 2 is the type.
-        Dim vals = DimeValorCampos(idContrato, "CodTercero,CodCentro,TipoTercero")
+        Dim vals = ValorCampos(idContrato, "CodTercero,CodCentro,TipoTercero")
         If vals Is Nothing Then Return ""
         respTipoTercero = vals(2).ToString
         respCodCentro = vals(1).ToString

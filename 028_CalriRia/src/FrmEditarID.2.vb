@@ -42,7 +42,7 @@ Partial Public Class FrmEditarID
     Private Sub BCopiarId_Click(sender As Object, e As EventArgs) Handles BCopiarId.Click
         Try
 
-            CopiarTexto(TId.Text)
+            SW.Sistema.CopiarTexto(TId.Text)
 
             DarMensaje("Id copiado")
 

@@ -84,7 +84,7 @@ Public Class StrEtiquetado
             ' machine number in the message.
             If value > 0 Then
                 Try
-                    Situar(CoEtiquetadora, value.ToString())
+                    DorraLor.ClXtraEditors.ComboBoxEdit.Situar(CoEtiquetadora, value.ToString())
                 Catch ex As Exception
                     Throw New System.Exception("No se pudo seleccionar la etiquetadora nº " & value, ex)
                 End Try
@@ -125,7 +125,7 @@ Public Class StrEtiquetado
             ' Cancel only restores the machine captured when the panel opened. The label is only
             ' changed by Aceptar, so there is nothing else to undo.
             If LEtiquetadora.Text <> _etiquetadoraAnterior Then
-                Situar(CoEtiquetadora, _etiquetadoraAnterior)
+                DorraLor.ClXtraEditors.ComboBoxEdit.Situar(CoEtiquetadora, _etiquetadoraAnterior)
             End If
 
             FlyoutPanel1.HideBeakForm()
@@ -490,7 +490,7 @@ Public Class StrEtiquetado
                 If codigo = "" Then
                     SW.Util.DarMensaje("Cancelado")
                 ElseIf IsNumeric(codigo) Then
-                    Return Situar(CoEtiquetadora, codigo)
+                    Return DorraLor.ClXtraEditors.ComboBoxEdit.Situar(CoEtiquetadora, codigo)
                 End If
                 ' Cancel and a non-numeric code both end here with False.
                 Return False

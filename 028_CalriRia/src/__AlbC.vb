@@ -393,7 +393,7 @@ Partial Public Class __Core
                         ' storing it.
                         kgAlb = Format(kgAlb, _core.FormatoPeso).A_Double
 
-                        If concepto = "" Then concepto = _core.Empresa.Articulos.Nombre(codArticulo)
+                        If concepto = "" Then concepto = _core.Empresa.Articulos.DimeNombre(codArticulo)
 
                         Dim codIva = _core.Empresa.Articulos.ValorCampo_s(codArticulo, "TIPOIVACOMPRA")
 
@@ -448,7 +448,7 @@ Partial Public Class __Core
 
                         _DB.CV_Incrementar(campos, valores, "UD", udPrecio)
 
-                        Dim res = Me.NuevoCV(campos, valores)
+                        Dim res = MyBase.Nuevo(campos, valores)
                         If res Is Nothing Then
                             MsgBox("Error grabando línea")
                             Return False

@@ -143,6 +143,28 @@ Partial Public Class __Core
         End Function
 
 
+        ''' <summary>
+        ''' Writes the lines of the batch as an Excel sheet (named after formato) to archivo, or to a
+        ''' file of the temporary folder when none is given, and opens it when asked.
+        ''' </summary>
+        Public Function GenerarExcel(idPartida As Integer, formato As String, archivo As String, abrir As Boolean, preguntar As Boolean, filtro As String) As Boolean
+          Try
+            Dim sql As String = "SELECT * FROM MV_PartidasLin WHERE Id=" & idPartida.ToString
+            If filtro <> "" Then sql &= " AND (" & filtro & ")"
+            Dim dt As DataTable = _DB.DataTable(sql & " ORDER BY Linea", Nothing, "Table", False)
+            If dt Is Nothing Then Return False
+            dt.TableName = If(formato = "", "Partida " & idPartida.ToString, formato)
+            If archivo = "" Then archivo = IO.Path.Combine(IO.Path.GetTempPath(), "Partida_" & idPartida.ToString & ".xls")
+            If preguntar AndAlso IO.File.Exists(archivo) AndAlso MsgBox("¿Reemplazar " & archivo & "?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return False
+            If Not SL.Sistema.Archivo.GrabarTexto(archivo, _DB.XML_DimeContenidoExcel(dt), False, System.Text.Encoding.UTF8) Then Return False
+            If abrir Then SW.Sistema.EjecutarArchivo(archivo, "", "", ProcessWindowStyle.Normal, "open", 0)
+            Return True
+          Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+            Return False
+          End Try
+        End Function
+
         Public Function ImprimirPartida(Id As Integer, Conf As DrameZa.ControlImpresion.ConfiguracionImpresion, Optional NoFinalizarImpresion As Boolean = False, Optional ByRef StrInf As DrameZa.ControlImpresion = Nothing) As Boolean
           Try
             ' Ids of zero or less are rejected before Calcular runs.

@@ -453,7 +453,7 @@ Partial Public Class __Core
                 Try
                     campos = ""
                     dicElemProc = _core.dbE.Diccionario.DimeTabla("dbo.ELEM_PROC")
-                    For Each campo As __Diccionario.DiccTabla.DiccCampo In dicElemProc.Campos
+                    For Each campo As SL.__Diccionario.DiccTabla.DiccCampo In dicElemProc.Campos
                         If campo.Campo.ToUpper = "ID" Then
                             Continue For
                         End If

@@ -74,14 +74,14 @@ Partial Public Class __Core
             End Property
 
             Public Function DimeDivisa(ByVal tarifa As String) As String
-                Return _DimeValorCampo(_core.Sistema.Empresa.Codigo & "," & tarifa, "DIVISA")
+                Return ValorCampo_s(_core.Sistema.Empresa.Codigo & "," & tarifa, "DIVISA")
             End Function
             Public Function DimeNombreTarifa(ByVal tarifa As String) As String
-                Return _DimeValorCampo(_core.Sistema.Empresa.Codigo & "," & tarifa, "DESCRIPCION")
+                Return ValorCampo_s(_core.Sistema.Empresa.Codigo & "," & tarifa, "DESCRIPCION")
             End Function
 
             Public Function DimeTarifaBase(ByVal tarifa As String) As String
-                Return _DimeValorCampo(_core.Sistema.Empresa.Codigo & "," & tarifa, "TARIFA_BASE")
+                Return ValorCampo_s(_core.Sistema.Empresa.Codigo & "," & tarifa, "TARIFA_BASE")
             End Function
             Public Function ValorCampoTarifa(ByVal tarifa As String, ByVal campo As String) As String
                 Dim sSql As String, sTemp As String

@@ -228,8 +228,8 @@ Partial Public Class __Core
                 If PonerLIKE Then
                   ' Wraps the text for a contains-match: "ABC" becomes "%ABC%". An existing
                   ' leading or trailing % is kept.
-                  If Not Left(Condicion, 1) = "%" Then Condicion = "%" & Condicion
-                  If Not Right(Condicion, 1) = "%" Then Condicion = Condicion & "%"
+                  If Not Strings.Left(Condicion, 1) = "%" Then Condicion = "%" & Condicion
+                  If Not Strings.Right(Condicion, 1) = "%" Then Condicion = Condicion & "%"
                   csTercero = " (" + TablaT + ".COD_TERCERO LIKE " & Condicion.SQL_EntreComillas("'") & " OR " + TablaT + ".NOMBRE LIKE " & Condicion.SQL_EntreComillas("'")
                   strNombre = _core.ParametroConfiguracion("CamposBuscarTerceros")
                   ' strNombre changes only through VCad, so the loop ends only when VCad empties
@@ -249,7 +249,7 @@ Partial Public Class __Core
                 If csTercero = "" Then
                   ' Drops the first four characters, the joining operator, because no name
                   ' condition comes before the type filter.
-                  CondicionFiltroTipo = Right(CondicionFiltroTipo, Len(CondicionFiltroTipo) - 4)
+                  CondicionFiltroTipo = Strings.Right(CondicionFiltroTipo, Len(CondicionFiltroTipo) - 4)
                 End If
                 csTercero &= CondicionFiltroTipo
               End If

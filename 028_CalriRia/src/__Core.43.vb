@@ -53,7 +53,7 @@ Partial Public Class __Core
                     campoKey = "Pais" : campoDescripcion = "Nombre"
 
 
-                    strSQL = "SELECT Pais,Nombre FROM " & _Tabla
+                    strSQL = "SELECT Pais,Nombre FROM " & Tabla
 
                     Dim i As Integer
                     ' The type is matched without regard to case. An unknown type leaves bDB False
@@ -279,7 +279,7 @@ Partial Public Class __Core
                     End If
 
 
-                    strSQL = "SELECT " & campoReturn & " FROM " & _Tabla
+                    strSQL = "SELECT " & campoReturn & " FROM " & Tabla
 
                     ' Here the type is case sensitive and only the long names filter. Any other
                     ' value lists every country.
@@ -330,7 +330,7 @@ Partial Public Class __Core
             Public Function DimeComunidad(codProvincia As String, Optional codPais As String = "") As String
                 Try
                     Dim strSQL As String
-                    strSQL = "SELECT Comunidad FROM " & _Tabla
+                    strSQL = "SELECT Comunidad FROM " & Tabla
                     strSQL &= " WHERE Provincia=" & _DB.SQL.PonComillas(codProvincia)
                     If codPais <> "" Then
                         strSQL &= " AND Pais=" & _DB.SQL.PonComillas(codPais)
@@ -356,7 +356,7 @@ Partial Public Class __Core
                 Try
                     Dim strSQL, resp As String
 
-                    strSQL = "SELECT Provincia,Pais,Nombre,Nombre2 FROM " & _Tabla
+                    strSQL = "SELECT Provincia,Pais,Nombre,Nombre2 FROM " & Tabla
                     strSQL &= " WHERE PROVINCIA IS NOT NULL"
 
                     If CodPais <> "" Then
@@ -399,7 +399,7 @@ Partial Public Class __Core
 
                     Dim strSQL As String
 
-                    strSQL = "SELECT PROVINCIA,PAIS,Nombre,Nombre2 FROM " & _Tabla
+                    strSQL = "SELECT PROVINCIA,PAIS,Nombre,Nombre2 FROM " & Tabla
                     strSQL &= " WHERE PROVINCIA IS NOT NULL"
 
                     If nombre <> "" Then

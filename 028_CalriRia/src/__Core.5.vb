@@ -119,7 +119,7 @@ Partial Public Class __Core
                     MsgBox("El tercero del contrato " & drCab("idContrato").ToString & " está mal definido")
                     Return False
                 End If
-                dtLin = _core.Empresa.Contratos.LineasContrato.get_DT(True, "*", "IdContrato=" & drCab("idContrato").ToString & " AND FechaAnulacion IS NULL", "Orden,Linea")
+                dtLin = _core.Empresa.Contratos.LineasContrato.DT(True, "*", "IdContrato=" & drCab("idContrato").ToString & " AND FechaAnulacion IS NULL", "Orden,Linea")
                 If dtLin Is Nothing OrElse dtLin.Rows.Count = 0 Then
                     MsgBox("EL CONTRATO NO TIENE LÍNEAS")
                     Return False

@@ -486,7 +486,7 @@ Partial Public Class __Core
 						Dim UdsBolsa As Integer
 						UdExpedicion = ""
 						Clase = ""
-						ValorUd = _core.Empresa.Articulos.ValoresCampos(CodArticuloAlbV, "CH_PIEZAS_COMO_UD,CH_PIEZAS_COMO_PESO,UD_EXPED,CLASE,AlbV_Multipl_UdCaja,UDS_CAJA")
+						ValorUd = _core.Empresa.Articulos.ValorCampos(CodArticuloAlbV, "CH_PIEZAS_COMO_UD,CH_PIEZAS_COMO_PESO,UD_EXPED,CLASE,AlbV_Multipl_UdCaja,UDS_CAJA")
 						If Not ValorUd Is Nothing Then
 							ChPiezasComoUd = _DB.A_Boolean(ValorUd(0))
 							UdExpedicion = ValorUd(2).ToString

@@ -11,6 +11,7 @@ Partial Public Class __Core
                     Asignado_OP = 1
                     Empezada = 2
                     Finalizada = 3
+                    Anulada = 4
                 End Enum
 
                 ''' <summary>
@@ -183,7 +184,7 @@ Partial Public Class __Core
                 ''' lines, shifting the rows in between. A nuevoOrden of 0 means one step.
                 ''' </summary>
                 Public Function CambiarOrden(codigo As String, reducirOrden As Boolean, nuevoOrden As Integer) As Boolean
-                    Dim dr As DataRow = get_DataRow(codigo)
+                    Dim dr As DataRow = DataRow(codigo)
                     If dr Is Nothing Then Return False
                     ' A null or non-numeric Orden returns False before anything is shifted.
                     If Not IsNumeric(dr("Orden")) Then Return False

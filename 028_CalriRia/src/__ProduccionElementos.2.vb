@@ -329,8 +329,8 @@ Partial Public Class __Core
 
                 ' Price type and unit come from the stored record; the article is not checked
                 ' again.
-                Dim UD = get_ValorCampo_s(id, "Ud")
-                Dim TipoPrecio = get_ValorCampo_s(id, "TIPO_PR").A_Integer
+                Dim UD = ValorCampo_s(id, "Ud")
+                Dim TipoPrecio = ValorCampo_s(id, "TIPO_PR").A_Integer
                 Return CV_Logistica(TipoPrecio, UD, logistica, campos, valores)
 
             End Function

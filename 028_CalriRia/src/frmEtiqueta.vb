@@ -265,7 +265,7 @@ Partial Class frmEtiqueta
     Private Sub BBI_StrInformes_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_StrInformes.ItemClick
         Try
             Dim conf As DrameZa.ControlImpresion.ConfiguracionImpresion = _core.Utilidades.Informes.SeleccionaInformeDX()
-            If conf Is Nothing OrElse conf.Formato = "" Then Exit Sub
+            If conf.Formato = "" Then Exit Sub
             TContenido.Text = "StrInformes" & vbCrLf & "INFORME=" & conf.Formato & vbCrLf & "CONDICION=" & vbCrLf & "COPIAS=1"
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
