@@ -3,7 +3,7 @@ Imports NorsaNia
 Imports SL.Sistema.Archivo
 Imports StrExtensiones
 
-Imports SW.Database
+Imports SW.__DB
 
 
 Imports SW.Util

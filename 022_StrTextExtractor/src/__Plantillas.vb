@@ -137,7 +137,7 @@ Public Class __Plantillas
     Private Sub BBI_Campos_ItemClick(sender As Object, e As ItemClickEventArgs)
         Bar_WinPantallaMaestroHijo(sender, _te.Campos)
     End Sub
-    Public Overrides Function Clonar(RegistroAClonar As DataRow, CodigoNuevo As String, Optional ByVal CamposForzados() As SL.Database.CampoValor = Nothing) As Object
+    Public Overrides Function Clonar(RegistroAClonar As DataRow, CodigoNuevo As String, Optional ByVal CamposForzados() As SL.__DB.CampoValor = Nothing) As Object
         Dim plantilla = DimeCodigo(RegistroAClonar)
         If String.IsNullOrWhiteSpace(plantilla) Then Return Nothing
         Dim r = MyBase.Clonar(RegistroAClonar, CodigoNuevo, CamposForzados)

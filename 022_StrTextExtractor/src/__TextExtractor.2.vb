@@ -16,7 +16,7 @@ Imports StrExtensiones
 Imports SL.Sistema.Archivo.Configuracion
 Imports SL.Sistema.Archivo.Entorno
 Imports SL.Datos
-Imports SL.Database
+Imports SL.__DB
 
 Imports StrTextExtractor.__Pluggin
 
@@ -145,7 +145,7 @@ Partial Public Class __TextExtractor
 
             '-----------------------------------------------------------------------------------------------
             If cadena <> "" Then
-                Dim tipoCnx As TiposConexion = SL.Database.__DimeTipoConexion(tipo)
+                Dim tipoCnx As TiposConexion = SL.__DB.__DimeTipoConexion(tipo)
                 Call IniciarInstancia(tipoCnx, cadena, nombreConexion, ArchivoDiccionario)
             End If
             Return True
@@ -229,7 +229,7 @@ Partial Public Class __TextExtractor
             Call dicc.Leer(archivoDiccionario)
         End If
 
-        Dim db_ As New SW.Database(tipoCnx, cadenaCnx, nombreCnx, dicc, "", "", 45, "")
+        Dim db_ As New SW.__DB(tipoCnx, cadenaCnx, nombreCnx, dicc, "", "", 45, "")
 
         _cnx = New __Conexion(db_, Nothing, Nothing, Nothing, "", Nothing, "")
         Return True
@@ -243,7 +243,7 @@ Partial Public Class __TextExtractor
     End Property
 
 
-    Public ReadOnly Property [Db] As SW.Database
+    Public ReadOnly Property [Db] As SW.__DB
         Get
             If _cnx Is Nothing Then Return Nothing
             Return _cnx.Db

@@ -10,7 +10,7 @@ Imports Microsoft.VisualBasic.FileIO
 Imports NorsaNia
 Imports DevExpress.XtraEditors
 
-Imports SW.Database
+Imports SW.__DB
 
 Partial Public Class __TextExtractor
 

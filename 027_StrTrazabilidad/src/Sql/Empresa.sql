@@ -4186,7 +4186,7 @@ CREATE TABLE ZX_Campos (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
-    Accion varchar(50),
+    Accion text,
     Multilinea bit,
     Pagina varchar(50),
     Cache bit,
@@ -4229,11 +4229,13 @@ CREATE TABLE ZX_Plantillas (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
-    Accion varchar(50),
-    AccionKo varchar(50),
+    Accion text,
+    AccionKo text,
     CadaPaginaIndependiente bit,
     PaginaDesde int,
     PaginaHasta int,
+    Transaccion bit,
+    Orden int,
     PRIMARY KEY (Plantilla)
 );
 
@@ -4249,6 +4251,7 @@ CREATE TABLE ZX_Reglas (
     FechaAnulacion datetime,
     Observacion text,
     Condicion text,
+    Orden int,
     PRIMARY KEY (Plantilla, Regla)
 );
 
