@@ -51,7 +51,7 @@ namespace DevExpress.XtraLayout
         internal LayoutControl Owner => Parent?.Owner ?? (this as LayoutGroup)?.OwnerControl ?? (this as LayoutGroup)?.Tabbed?.Owner;
         internal bool Shown => visibility == LayoutVisibility.Always || visibility == LayoutVisibility.OnlyInRuntime;
         internal void Changed() => Owner?.Rebuild();
-        internal abstract Control View();
+        internal abstract Control View(int ancho);
     }
 
     /// <summary>A caption and a control.</summary>
@@ -68,13 +68,13 @@ namespace DevExpress.XtraLayout
         public Size MaxSize { get; set; }
         public Size MinSize { get; set; }
         internal Label Caption { get { label.Text = Text; return label; } }
-        internal override Control View() => control;
+        internal override Control View(int ancho) => control;
     }
 
     public partial class EmptySpaceItem : BaseLayoutItem
     {
         public override string TypeName => "EmptySpaceItem";
-        internal override Control View() => null;
+        internal override Control View(int ancho) => null;
     }
 
     public partial class LayoutGroupItemCollection : CollectionBase
@@ -123,31 +123,33 @@ namespace DevExpress.XtraLayout
         void Add(BaseLayoutItem item) { item.Parent = this; Items.Add(item); Changed(); }
 
         /// <summary>The group's view: its items stacked, inside a group box when it has borders and text.</summary>
-        internal override Control View()
+        internal override Control View(int ancho)
         {
+            bool caja = borders && Text != "" && Parent != null;
+            int interior = caja ? ancho - 10 : ancho;
             Panel.Controls.Clear();
-            int y = 4, w = 0;
+            int y = 4;
             var shown = Items.Cast<BaseLayoutItem>().Where(i => i.Shown).ToList();
             int captions = shown.OfType<LayoutControlItem>().Where(i => i.TextVisible).Select(i => i.Caption.PreferredWidth).DefaultIfEmpty(0).Max();
             foreach (var item in shown)
             {
-                var v = item.View();
+                bool conCaption = item is LayoutControlItem;
+                int x = conCaption ? captions + 10 : 4;
+                var v = item.View(interior - x - 4);
                 if (v == null) { y += 10; continue; }
                 if (item is LayoutControlItem li && li.TextVisible) { var l = li.Caption; l.Location = new Point(4, y + 3); Panel.Controls.Add(l); }
-                bool conCaption = item is LayoutControlItem;
-                v.Location = new Point(conCaption ? captions + 10 : 4, y);
-                v.Anchor = AnchorStyles.Top | AnchorStyles.Left | AnchorStyles.Right;
+                v.Location = new Point(x, y);
+                v.Width = Math.Max(interior - x - 4, 40);
                 Panel.Controls.Add(v);
-                w = Math.Max(w, v.Right);
                 y += v.Height + 4;
             }
-            Panel.Size = new Size(Math.Max(w + 4, 200), y);
-            if (borders && Text != "" && Parent != null)
+            Panel.Size = new Size(interior, y);
+            if (caja)
             {
                 box = box ?? new GroupBox();
                 box.Text = Text; box.Controls.Clear();
-                Panel.Location = new Point(3, 16); Panel.Anchor = AnchorStyles.Top | AnchorStyles.Left | AnchorStyles.Right;
-                box.Size = new Size(Panel.Width + 6, Panel.Height + 20);
+                Panel.Location = new Point(3, 16);
+                box.Size = new Size(ancho, Panel.Height + 20);
                 box.Controls.Add(Panel);
                 return box;
             }
@@ -155,7 +157,11 @@ namespace DevExpress.XtraLayout
         }
     }
 
-    public partial class LayoutControlGroup : LayoutGroup { }
+    public partial class LayoutControlGroup : LayoutGroup, ISupportInitialize
+    {
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
 
     /// <summary>Groups shown as the pages of a tab control.</summary>
     public partial class TabbedGroup : BaseLayoutItem
@@ -170,22 +176,22 @@ namespace DevExpress.XtraLayout
         public LayoutControlGroup AddTabPage(string text) => AddTabPage(new LayoutControlGroup { Text = text });
         public LayoutControlGroup AddTabPage(LayoutControlGroup page) { page.Parent = null; page.Tabbed = this; TabPages.Add(page); Changed(); return page; }
 
-        internal override Control View()
+        internal override Control View(int ancho)
         {
             tabs.TabPages.Clear();
-            int h = 0, w = 0;
+            int h = 0;
             foreach (LayoutGroup g in TabPages)
             {
                 if (!g.Shown) continue;
-                var v = g.View();
+                var v = g.View(ancho - 12);
                 var p = new TabPage(g.Text) { Tag = g };
-                v.Location = new Point(0, 0); v.Anchor = AnchorStyles.Top | AnchorStyles.Left | AnchorStyles.Right;
+                v.Location = new Point(0, 0);
                 p.Controls.Add(v);
                 tabs.TabPages.Add(p);
-                h = Math.Max(h, v.Height); w = Math.Max(w, v.Width);
+                h = Math.Max(h, v.Height);
                 if (g == selected) tabs.SelectedTab = p;
             }
-            tabs.Size = new Size(w + 12, h + 30);
+            tabs.Size = new Size(ancho, h + 30);
             return tabs;
         }
     }
@@ -198,7 +204,7 @@ namespace DevExpress.XtraLayout
     public partial class LayoutControl : ScrollableControl, ISupportInitialize
     {
         LayoutControlGroup root; int updating;
-        public LayoutControl() { AutoScroll = true; Root = new LayoutControlGroup { GroupBordersVisible = false }; }
+        public LayoutControl() { Root = new LayoutControlGroup { GroupBordersVisible = false }; }
         public LayoutControlGroup Root { get => root; set { root = value; if (value != null) { value.OwnerControl = this; value.Parent = null; } Rebuild(); } }
         public OptionsCustomizationForm OptionsCustomizationForm { get; } = new OptionsCustomizationForm();
         public OptionsFocus OptionsFocus { get; } = new OptionsFocus();
@@ -220,9 +226,8 @@ namespace DevExpress.XtraLayout
         {
             if (updating > 0 || root == null) return;
             SuspendLayout();
-            var v = root.View();
+            var v = root.View(Math.Max(ClientSize.Width, 200));
             v.Dock = DockStyle.Fill;
-            root.Panel.AutoScroll = true;
             if (!Controls.Contains(v)) { Controls.Clear(); Controls.Add(v); }
             ResumeLayout();
         }
@@ -255,6 +260,12 @@ namespace DevExpress.XtraLayout
                 i.Visibility = (LayoutVisibility)Enum.Parse(typeof(LayoutVisibility), (string)e.Attribute("Visibility"));
             }
             updating--;
+            Rebuild();
+        }
+
+        protected override void OnResize(EventArgs e)
+        {
+            base.OnResize(e);
             Rebuild();
         }
 
