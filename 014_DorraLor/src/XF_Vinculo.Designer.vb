@@ -401,8 +401,6 @@ Partial Class XF_Vinculo
         'PanelDoc
         '
         Me.PanelDoc.AllowDrop = True
-        Me.PanelDoc.Controls.Add(Me.PanelTop2)
-        Me.PanelDoc.Controls.Add(Me.PanelTop1)
         Me.PanelDoc.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PanelDoc.Location = New System.Drawing.Point(0, 45)
         Me.PanelDoc.Name = "PanelDoc"
@@ -469,6 +467,8 @@ Partial Class XF_Vinculo
         Me.ClientSize = New System.Drawing.Size(796, 520)
         Me.ControlBox = False
         Me.Controls.Add(Me.PanelDoc)
+        Me.Controls.Add(Me.PanelTop2)
+        Me.Controls.Add(Me.PanelTop1)
         Me.Controls.Add(Me.barDockControlLeft)
         Me.Controls.Add(Me.barDockControlRight)
         Me.Controls.Add(Me.barDockControlBottom)
