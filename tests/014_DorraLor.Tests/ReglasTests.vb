@@ -1,0 +1,135 @@
+Imports System.Windows.Forms
+
+' The rules and error paths the jobs rest on.
+Public Class ReglasTests
+
+    <Fact>
+    Public Sub ElLogGuardaElMinimoDeRegistrosAunqueSeanAntiguos()
+        Dim db = NuevaDb("r_log")
+        Dim log As New __Log(db)
+        Assert.True(log.ComprobarEstructura())
+        For i = 1 To 4 : log.Registrar("T", "B" & i, "Crear", "", "") : Next
+        db.EjecutarSql("UPDATE G_LOG SET FECHA='2020-01-01' WHERE ID<>'B4'")
+        Dim borrados As Integer = -1
+        Assert.True(log.RecortarLog(borrados))
+        Assert.Equal(0, borrados)
+        Assert.Equal(4, db.A_Integer(db.DimeValorCampo("SELECT COUNT(*) FROM G_LOG")))
+        ' Reading the configuration created its default row.
+        Assert.Equal("90 10000", db.DimeValorCampo("SELECT CAST(DIAS AS VARCHAR)+' '+CAST(NUM_REGISTROS AS VARCHAR) FROM G_LOG_CFG WHERE CODIGO='1'"))
+    End Sub
+
+    <Fact>
+    Public Sub UnVinculoAUnArchivoQueNoExisteNoSeGuarda()
+        Dim db = NuevaDb("r_vinc1")
+        __Vinculos.ComprobarEstructura(db)
+        Dim v As New __Vinculos(db, Nothing, "M_Articulos", "A1", True, True, "UT_Vinculos", "")
+        Using c As New CerradorDialogos
+            Assert.Equal(0, v.GuardarNuevoVinculo("x", "/no/existe/doc.pdf", __Vinculos.TiposVinculos.Archivo, Nothing))
+            Assert.Single(c.Vistos)
+        End Using
+        Assert.Equal(0, v.NumeroDocumentosVinculados())
+        ' A web address is stored as given, without checking or copying it.
+        Assert.True(v.GuardarNuevoVinculo("", "https://example.invalid/a/b.pdf", __Vinculos.TiposVinculos.Archivo, Nothing) > 0)
+        Assert.Equal("b.pdf", v.DtListaDocumentos().Rows(0)("Nombre"))
+    End Sub
+
+    <Fact>
+    Public Sub UnVinculoAnuladoSoloSeListaAlPedirAnulados()
+        Dim db = NuevaDb("r_vinc2")
+        __Vinculos.ComprobarEstructura(db)
+        Dim v As New __Vinculos(db, Nothing, "M_Articulos", "A1", True, True, "UT_Vinculos", "")
+        Dim id = v.GuardarNuevoVinculo("Web", "https://example.invalid/x", __Vinculos.TiposVinculos.Archivo, Nothing)
+        Assert.True(v.Actualizar(id, "Web", "https://example.invalid/x", __Vinculos.TiposVinculos.Archivo, Nothing, #1/1/2024#))
+        Assert.Equal(0, v.NumeroDocumentosVinculados())
+        Assert.Equal(1, __Vinculos.__DtListaDocumentos(db, "M_Articulos", "A1", "UT_Vinculos", True).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub UnCampoObligatorioVaciadoNoSeGraba()
+        Dim db = NuevaDb("r_edicion")
+        Dim f As New FEdicion(db, "Artículo", "PruebaObl", "Codigo,Nombre,Importe", "T_Prueba", "Codigo='B1'")
+        f.Show() : Pausa(400)
+        Ctl(f, "CC_PruebaObl_Nombre").Text = ""
+        SW.Util.lanzarExcepcion = True
+        Try
+            Dim ex = Assert.ThrowsAny(Of Exception)(Function() f.strLayout.Grabar())
+            Assert.Contains("Nombre", ex.Message)
+        Finally
+            SW.Util.lanzarExcepcion = False
+        End Try
+        Assert.Equal("Arandela", db.DimeValorCampo("SELECT Nombre FROM T_Prueba WHERE Codigo='B1'"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SinConfirmarLaTransaccionLaSqlSeDeshace()
+        Dim db = NuevaDb("r_sql")
+        Dim log As New __Log(db)
+        log.ComprobarEstructura()
+        Dim q As New XF_SqlQuery(db, log)
+        q.Show() : Pausa()
+        CType(Ctl(q, "ChUsarTransaccion"), DevExpress.XtraEditors.CheckEdit).Checked = True
+        Ctl(q, "TSql").Text = "DELETE FROM T_Prueba"
+        Using c As New CerradorDialogos With {.Respuesta = DialogResult.No}
+            CType(Ctl(q, "BEjecutar"), Button).PerformClick()
+            Pausa(300)
+        End Using
+        Assert.Equal(5, db.A_Integer(db.DimeValorCampo("SELECT COUNT(*) FROM T_Prueba")))
+        Assert.Equal("Rollback:5", db.DimeValorCampo("SELECT ID FROM G_LOG"))
+        q.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExportarNoSobrescribeUnArchivo()
+        Dim db = NuevaDb("r_export")
+        Dim grid As New DevExpress.XtraGrid.GridControl()
+        Dim vista As New DevExpress.XtraGrid.Views.Grid.GridView()
+        grid.MainView = vista
+        Dim g As New XtraGridManager(grid, db)
+        Assert.True(g.RellenaLista("SELECT Codigo,Nombre FROM T_Prueba"))
+        Dim archivo = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(archivo, "previo")
+        Using c As New CerradorDialogos
+            Assert.False(g.Exportar(XtraGridManager.TiposExportacion.XML, archivo))
+        End Using
+        Assert.Equal("previo", IO.File.ReadAllText(archivo))
+    End Sub
+
+    <Fact>
+    Public Sub ElBuscadorMuestraElNombreDelCodigoYSuId()
+        Dim db = NuevaDb("r_buscador")
+        db.EjecutarSql("CREATE TABLE T_Tipos (Id INT, Codigo VARCHAR(5), Nombre VARCHAR(20))")
+        db.EjecutarSql("INSERT INTO T_Tipos VALUES (1,'NAC','Nacional')")
+        db.EjecutarSql("INSERT INTO T_Tipos VALUES (2,'EXT','Extranjero')")
+        Dim s As New StrSearchLookupEdit()
+        Dim cambios As Integer
+        AddHandler s.EditValueChanged, Sub() cambios += 1
+        Assert.True(s.CargarFuncionesSeleccion("Id", "Codigo", "Nombre", db, "SELECT Id,Codigo,Nombre FROM T_Tipos", "NAC"))
+        Assert.Equal("Nacional", s.ValorNombre)
+        Assert.Equal(1, s.ValorId)
+        s.ValorId = 2
+        Assert.Equal("EXT", s.Text)
+        Assert.Equal("Extranjero", s.ValorNombre)
+        Assert.True(cambios >= 2)
+        ' Reloading keeps the value; emptying clears list and value.
+        Assert.True(s.CargarFuncionesSeleccion("Id", "Codigo", "Nombre", db, "SELECT Id,Codigo,Nombre FROM T_Tipos", "NAC"))
+        Assert.Equal("EXT", s.EditValue)
+        s.Vaciar(True)
+        Assert.Equal("", s.ValorCodigo)
+        Assert.Equal(0, s.ValorId)
+    End Sub
+
+    <Fact>
+    Public Sub LaEtiquetaDeUnEditorDaSusDatos()
+        Dim campo = "", valor = "", longitud = 0, nulos = True, id = "", nombre = ""
+        Dim tipo As ClXtraEditors.TiposDatos
+        Dim editor As ClXtraEditors.TiposEditor
+        Assert.True(ClXtraEditors.DimeValoresTag("Column=Importe" & vbCrLf & "Editor=CalcEdit" & vbLf & "TipoDato=Numerico" & vbLf & "Longitud=8" & vbLf & "Admite nulos=0" & vbLf & "SqlSelectId=SELECT 1",
+                                                 0, campo, editor, valor, tipo, longitud, nulos, id, nombre))
+        Assert.Equal(("Importe", ClXtraEditors.TiposEditor.DX_CalcEdit, ClXtraEditors.TiposDatos.Numerico, 8, False, "SELECT 1", ""), (campo, editor, tipo, longitud, nulos, id, nombre))
+        Assert.True(ClXtraEditors.DimeValoresTag("Tipo=Desconocido", 0, , , , tipo))
+        Assert.Equal(ClXtraEditors.TiposDatos.Texto, tipo)
+        Assert.False(ClXtraEditors.DimeValoresTag("", 0, campo))
+    End Sub
+
+End Class
