@@ -51,7 +51,6 @@ Partial Public Class __Core
             End Get
         End Property
 
-        Private Property _Dashboards As ZalsaNia.__Dashboard
         Public ReadOnly Property Dashboards As ZalsaNia.__Dashboard
             Get
                 ' Built from the core connection at first access, so later connection changes are
@@ -229,7 +228,7 @@ Partial Public Class __Core
                             ByVal CondicionAdicional As String,
                             ByVal CamposOrden As String,
                             ByVal Titulo As String,
-                            ByVal MultiSeleccion As Boolean,
+                            Optional ByVal MultiSeleccion As Boolean = False,
                             Optional ByVal LDescripcion As System.Windows.Forms.Label = Nothing,
                             Optional ByRef RespNombre As String = "") As String
             Try
