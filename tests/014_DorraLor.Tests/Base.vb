@@ -66,6 +66,17 @@ Public Module Base
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Shows a window the way the program does, failing when it opens an error or message window.
+    ''' </summary>
+    Public Sub Mostrar(f As Form)
+        Using c As New CerradorDialogos
+            f.Show()
+            Pausa(400)
+            Assert.Empty(c.Vistos)
+        End Using
+    End Sub
+
     Public Function Ctl(f As Form, nombre As String) As Control
         Return f.Controls.Find(nombre, True)(0)
     End Function

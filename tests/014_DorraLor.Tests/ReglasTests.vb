@@ -48,7 +48,7 @@ Public Class ReglasTests
     Public Sub UnCampoObligatorioVaciadoNoSeGraba()
         Dim db = NuevaDb("r_edicion")
         Dim f As New FEdicion(db, "Artículo", "PruebaObl", "Codigo,Nombre,Importe", "T_Prueba", "Codigo='B1'")
-        f.Show() : Pausa(400)
+        Mostrar(f)
         Ctl(f, "CC_PruebaObl_Nombre").Text = ""
         SW.Util.lanzarExcepcion = True
         Try
@@ -67,7 +67,7 @@ Public Class ReglasTests
         Dim log As New __Log(db)
         log.ComprobarEstructura()
         Dim q As New XF_SqlQuery(db, log)
-        q.Show() : Pausa()
+        Mostrar(q)
         CType(Ctl(q, "ChUsarTransaccion"), DevExpress.XtraEditors.CheckEdit).Checked = True
         Ctl(q, "TSql").Text = "DELETE FROM T_Prueba"
         Using c As New CerradorDialogos With {.Respuesta = DialogResult.No}
@@ -76,6 +76,25 @@ Public Class ReglasTests
         End Using
         Assert.Equal(5, db.A_Integer(db.DimeValorCampo("SELECT COUNT(*) FROM T_Prueba")))
         Assert.Equal("Rollback:5", db.DimeValorCampo("SELECT ID FROM G_LOG"))
+        q.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LaSentenciaGuardadaSeCargaDesdeElArbolDeCapitulos()
+        Dim db = NuevaDb("r_capitulos")
+        Assert.True(XF_SqlQuery.__ComprobarEstructura(db))
+        db.EjecutarSql("INSERT INTO UT_SqlCapitulos (Capitulo,Padre,Nombre,Orden) VALUES ('INF','','Informes',1)")
+        db.EjecutarSql("INSERT INTO UT_SqlSentencias (Capitulo,Nombre,SentenciaSql,Orden) VALUES ('INF','Caros','SELECT * FROM T_Prueba WHERE Importe>20',1)")
+        Dim q As New XF_SqlQuery(db)
+        Mostrar(q)
+        Dim arbol = CType(Ctl(q, "TreeListCap"), DevExpress.XtraTreeList.TreeList)
+        Assert.Equal(1, arbol.Nodes.Count)
+        Dim sentencia = arbol.Nodes(0).Nodes(0)
+        Assert.Equal("INF", sentencia("Padre"))
+        arbol.FocusedNode = sentencia
+        Pausa()
+        Assert.Equal("SELECT * FROM T_Prueba WHERE Importe>20", Ctl(q, "TSql").Text)
+        Assert.Equal("Caros", Ctl(q, "TNombre").Text)
         q.Close()
     End Sub
 

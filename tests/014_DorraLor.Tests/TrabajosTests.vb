@@ -7,7 +7,7 @@ Public Class TrabajosTests
     Public Sub ListaFiltraOrdenaExportaYGuardaLaDisposicion()
         Dim db = NuevaDb("t_grid")
         Dim f As New FGridLista(FGridLista.Accion.Listado, db, "SELECT * FROM T_Prueba", "PruebaGrid", "Test", "Artículos")
-        f.Show() : Pausa()
+        Mostrar(f)
         Dim g = f.StrGrid
         Assert.Equal(5, g.GridV.RowCount)
         g.GridV.Columns("Nombre").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
@@ -23,7 +23,7 @@ Public Class TrabajosTests
         f.Close() : Pausa()
 
         Dim f2 As New FGridLista(FGridLista.Accion.Listado, db, "SELECT * FROM T_Prueba", "PruebaGrid", "Test", "Artículos")
-        f2.Show() : Pausa()
+        Mostrar(f2)
         Assert.False(f2.StrGrid.GridV.Columns("Fecha").Visible)
         f2.StrGrid.EliminarLayout()
         f2.Close()
@@ -33,7 +33,7 @@ Public Class TrabajosTests
     Public Sub EditaUnRegistroYLoGraba()
         Dim db = NuevaDb("t_edicion")
         Dim f As New FEdicion(db, "Artículo", "PruebaEd", "Codigo,Nombre,Importe,Fecha,Activo", "T_Prueba", "Codigo='A1'")
-        f.Show() : Pausa(400)
+        Mostrar(f)
         Assert.Equal("Tornillo", Ctl(f, "CC_PruebaEd_Nombre").Text)
         Assert.IsType(Of DevExpress.XtraEditors.CheckEdit)(Ctl(f, "CC_PruebaEd_Activo"))
         Ctl(f, "CC_PruebaEd_Nombre").Text = "Tornillo M6"
@@ -91,7 +91,7 @@ Public Class TrabajosTests
         Assert.Contains(b.ContextMenuStrip.Items.Cast(Of ToolStripItem), Function(i) i.Text = "Archivo albaran.pdf (" & Format(#1/1/2030#, "d") & ")")
 
         Dim f As New XF_Vinculo(v, -1)
-        f.Show() : Pausa()
+        Mostrar(f)
         Assert.Equal("albaran.pdf", Ctl(f, "TNombre").Text)
         Assert.True(f.MostrarVinculo(True, "S"))
         Assert.Equal("2/2", Ctl(f, "LOrden").Text)

@@ -191,7 +191,7 @@ namespace DevExpress.XtraTreeList
                 Nodes.Clear(); NextId = 0;
                 if (dataSource == null) return;
                 var list = ListBindingHelper.GetList(dataSource, DataMember) as IList; if (list == null) return;
-                var props = ListBindingHelper.GetListItemProperties(dataSource, DataMember, null);
+                var props = ListBindingHelper.GetListItemProperties(list);
                 if (Columns.Count == 0 && OptionsBehavior.AutoPopulateColumns)
                     foreach (PropertyDescriptor pd in props) if (pd.Name != KeyFieldName && pd.Name != ParentFieldName) Columns.AddVisible(pd.Name);
                 var keyPd = props.Find(KeyFieldName, true); var parentPd = props.Find(ParentFieldName, true);
