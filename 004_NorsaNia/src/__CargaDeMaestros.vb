@@ -19,9 +19,10 @@ Public Class __CargaDeMaestros
         Dim tc = db.TipoConexion
         Dim t = est.IncrementarTablas(db.Info.Database, If(tc = SL.__DB.TiposConexion.SqlServer, "dbo", ""), "UT_CargaMaestros", "Maestro", "", Nothing, "")
         t.IncrementarCampos(tc, "Maestro", "VARCHAR", 50, 0, 0, True, "", False, False, False, "", "", "")
-        For Each c As String() In {New String() {"Nombre", "100"}, {"Tabla", "100"}, {"AliasTabla", "20"}, {"CampoId", "50"}, {"CamposCodigo", "200"}, {"CampoNombre", "50"},
-                                   {"Formulario", "100"}, {"Menu", "250"}, {"UsuarioCrea", "25"}, {"UsuarioModifica", "25"}, {"UsuarioAnulacion", "25"}}
-            t.IncrementarCampos(tc, c(0), "VARCHAR", CInt(c(1)), 0, 0, False, "", True, False, False, "", "", "")
+        For Each c As String In {"Nombre:100", "Tabla:100", "AliasTabla:20", "CampoId:50", "CamposCodigo:200", "CampoNombre:50", "Formulario:100", "Menu:250",
+                                 "UsuarioCrea:25", "UsuarioModifica:25", "UsuarioAnulacion:25"}
+            Dim p() As String = c.Split(":"c)
+            t.IncrementarCampos(tc, p(0), "VARCHAR", CInt(p(1)), 0, 0, False, "", True, False, False, "", "", "")
         Next
         t.IncrementarCampos(tc, "Orden", "INT")
         For Each c As String In {"FechaCrea", "FechaModifica", "FechaAnulacion"}

@@ -264,7 +264,7 @@ Partial Public Class __Identificacion
     ''' Whether the user may do an action on an element (by id, or by name when the id is 0).
     ''' Without permission rows everyone may. Otherwise the row of the user wins over the row of
     ''' his role, and that over the row of his profile; a row for one entity wins over the row for
-    ''' all ("*"). When rows exist but none reaches the user, he may not.
+    ''' all ("*"). When no row reaches him, he may only if the action was only denied to others.
     ''' </summary>
     Public Function TienePermiso(accion As String, idElemento As Integer, elemento As String) As Boolean
         If _usuario.Administrador AndAlso Not HaySuplantacion Then Return True
@@ -277,7 +277,8 @@ Partial Public Class __Identificacion
             Dim p As Integer = Prioridad(r)
             If p > mejorPrioridad Then mejorPrioridad = p : mejor = r
         Next
-        If mejor Is Nothing Then Return False
+        ' No row reaches the user: he may unless the action was granted to someone (then only they may).
+        If mejor Is Nothing Then Return filas.All(Function(r) SL.__DB.__A_Boolean(r("Denegado")))
         Return Not SL.__DB.__A_Boolean(mejor("Denegado"))
     End Function
 

@@ -435,14 +435,8 @@ Partial Public Class __Maestro
         If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
             Dim row As DataRow = dt.Rows(0)
             Dim numColumnas As Integer = dt.Columns.Count
-            Dim columCodigo As Integer
-            ' The code is in the last column, or in the second last when the master has a name
-            ' field that follows it.
-            If CampoNombre = "" Then
-                columCodigo = numColumnas - 1
-            Else
-                columCodigo = numColumnas - 2
-            End If
+            ' The last code field is found by name, since the name and Id columns may follow it.
+            Dim columCodigo As Integer = dt.Columns.IndexOf(CamposCodigo(CamposCodigo.GetUpperBound(0)))
 
             ' Preparar el próximo código
             Dim Codigo As String = row(columCodigo).ToString

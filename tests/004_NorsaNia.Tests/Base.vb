@@ -24,6 +24,7 @@ Public Class Base
             "UsuarioCrea VARCHAR(25), FechaCrea DATETIME, UsuarioModifica VARCHAR(25), FechaModifica DATETIME, UsuarioAnulacion VARCHAR(25), FechaAnulacion DATETIME, Observaciones TEXT)")
         Assert.True(__PermisosEntidades_Estructura())
         Cnx = New __Conexion(Db, Identificacion(usuario), Db, Nothing, "G_Maestros", __Listados.__EstructuraListadosStrTrazabilidad())
+        Assert.True(Cnx.ComprobarEstructura())
         Clientes = NuevoMaestroClientes()
     End Sub
 

@@ -74,7 +74,10 @@ Public Class MaestroTests
             m.Nuevo({"Codigo", "Nombre"}, {"A009", "x"})
             Assert.Equal("A010", m.NuevoCodigo())
             Assert.Throws(Of Exception)(Sub() m.ActualizarRegistro_C("", {"Nombre"}, {"y"}))
-            Assert.Throws(Of Exception)(Sub() m.ActualizarRegistro_C("0=0", {"Nombre"}, {"y"}, Nothing, "", False, False, True, 0 + 0.5))
+            m.Nuevo({"Codigo", "Nombre"}, {"A010", "y"})
+            ' More records than the maximum: nothing is written.
+            Assert.Throws(Of Exception)(Sub() m.ActualizarRegistro_C("0=0", {"Nombre"}, {"z"}, Nothing, "", False, False, True, 1))
+            Assert.Equal("y", m.DimeNombre("A010"))
         End Using
     End Sub
 
@@ -86,7 +89,8 @@ Public Class MaestroTests
             m.CampoOrden = "Orden"
             b.Sql("INSERT INTO T_Lineas VALUES ('P1','a',5)") : b.Sql("INSERT INTO T_Lineas VALUES ('P1','b',2)") : b.Sql("INSERT INTO T_Lineas VALUES ('P1','c',2)")
             Assert.True(m.AumentarOrden("P1,b"))
-            Assert.Equal("a:3,b:2,c:1", b.Valor("SELECT GROUP_CONCAT(Linea || ':' || Orden) FROM (SELECT Linea, Orden FROM T_Lineas ORDER BY Linea)"))
+            Dim orden = b.Db.DataTable("SELECT Linea, Orden FROM T_Lineas ORDER BY Linea").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & r(1).ToString)
+            Assert.Equal("a:3,b:2,c:1", String.Join(",", orden))
             Assert.False(m.ReducirOrden("P1,c"))
         End Using
     End Sub

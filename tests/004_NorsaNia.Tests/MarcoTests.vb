@@ -7,7 +7,6 @@ Public Class MarcoTests
     <Fact>
     Public Sub PropiedadesDeLaConexionYEstructura()
         Using b As New Base
-            Assert.True(b.Cnx.ComprobarEstructura(Nothing))
             Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM UT_Eventos"))
             Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM WF_RunStep"))
             Using f As New FConexionPropiedades(b.Cnx)
@@ -41,7 +40,6 @@ Public Class MarcoTests
     <Fact>
     Public Sub UnWorkflowSeIniciaEjecutaYTermina()
         Using b As New Base
-            Assert.True(b.Cnx.ComprobarEstructura(Nothing))
             Dim wf = b.Cnx.WF
             Dim id As Integer = CInt(b.Clientes.Nuevo({"Codigo", "Nombre"}, {"C001", "Uno"}))
             Dim idWf As Integer = CInt(wf.WF_Evdebex.Nuevo({"WF", "Nombre", "Maestro", "Desencadenador", "MaxEjec"}, {"ALTA", "Alta", "M_Clientes", "Menu", 1}))
@@ -67,23 +65,26 @@ Public Class MarcoTests
 
     <Fact>
     Public Sub CorreoConElSmtpDelUsuario()
-        Using b As New Base
-            Dim carpeta As String = "/tmp/NorsaNia.Tests/correo"
-            Directory.CreateDirectory(carpeta)
-            For Each f In Directory.GetFiles(carpeta) : File.Delete(f) : Next
-            Dim mm As New __MailManager(b.Cnx)
-            Assert.True(mm.ComprobarEstructura(Nothing))
-            Dim registros = b.Db.DataTable("SELECT 'C001' AS Codigo, 'Uno' AS Nombre")
-            ' Without an SMTP server for the user nothing is sent.
-            Assert.ThrowsAny(Of Exception)(Function() mm.EnviarRegistros("Clientes", "x@correo.example", "Clientes", registros))
-            Dim idSmtp As Integer = CInt(mm.Smtp.Nuevo({"SMTP_Email", "SMTP_Servidor", "SMTP_Puerto", "SMTP_Anonimo"}, {"ana@correo.example", "localhost", 25, True}))
-            mm.MailUsuarios.Nuevo({"Usuario", "IdSmtp", "Maestro", "Orden"}, {"ana", idSmtp, "", 1})
-            mm.Firmas.Nuevo({"Nombre", "Usuario", "Firma", "Orden"}, {"F1", "ana", "Ana, oficina", 1})
-            Assert.True(mm.EnviarRegistros("Clientes", "x@correo.example", "Clientes", registros))
-            Dim eml As String = File.ReadAllText(Directory.GetFiles(carpeta).Single)
-            Assert.Contains("ana@correo.example", eml)
-            Assert.Contains("x@correo.example", eml)
-        End Using
+        Dim carpeta As String = Path.Combine(Path.GetTempPath, "NorsaNia.Tests." & Guid.NewGuid.ToString("N"))
+        Dim smtp As New SmtpStandIn.SmtpServer(carpeta, 0)
+        smtp.Start()
+        Try
+            Using b As New Base
+                Dim mm As New __MailManager(b.Cnx)
+                Dim registros = b.Db.DataTable("SELECT 'C001' AS Codigo, 'Uno' AS Nombre")
+                ' Without an SMTP server for the user nothing is sent.
+                Assert.ThrowsAny(Of Exception)(Function() mm.EnviarRegistros("Clientes", "x@correo.example", "Clientes", registros))
+                Dim idSmtp As Integer = CInt(mm.Smtp.Nuevo({"SMTP_Email", "SMTP_Servidor", "SMTP_Puerto", "SMTP_Anonimo"}, {"ana@correo.example", "127.0.0.1", smtp.Port, True}))
+                mm.MailUsuarios.Nuevo({"Usuario", "IdSmtp", "Maestro", "Orden"}, {"ana", idSmtp, "", 1})
+                mm.Firmas.Nuevo({"Nombre", "Usuario", "Firma", "Orden"}, {"F1", "ana", "Ana, oficina", 1})
+                Assert.True(mm.EnviarRegistros("Clientes", "x@correo.example", "Clientes", registros))
+                Dim eml As String = File.ReadAllText(Directory.GetFiles(carpeta).Single)
+                Assert.Contains("ana@correo.example", eml)
+                Assert.Contains("x@correo.example", eml)
+            End Using
+        Finally
+            smtp.Stop()
+        End Try
     End Sub
 
     <Fact>
@@ -129,7 +130,6 @@ Public Class MarcoTests
     <Fact>
     Public Sub LosEventosDelMaestroSeEjecutanConSusCampos()
         Using b As New Base
-            Assert.True(b.Cnx.ComprobarEstructura(Nothing))
             b.Cnx.Eventos_P.Nuevo({"Tipo", "Desencadenador", "Nombre", "Accion", "Orden"},
                                   {"M_Clientes", "CrearDespues", "Mayúsculas", "UPDATE T_Clientes SET Nombre=UPPER(Nombre) WHERE Codigo={Codigo}", 1})
             b.Cnx.Eventos_P.Nuevo({"Tipo", "Desencadenador", "Nombre", "Accion", "Condicion", "Orden"},
@@ -150,7 +150,10 @@ Public Class MarcoTests
             b.Clientes.Nuevo({"Codigo", "Nombre"}, {"C001", "Uno"})
             Dim f As FMaestro = b.Clientes.WinForm_Maestro()
             f.CargarFormulario()
-            Dim combo = DirectCast(f.Z_BarManager.Items.Cast(Of DevExpress.XtraBars.BarItem).First(Function(i) i.Name = "CoLista"), DevExpress.XtraBars.BarEditItem)
+            Dim combo As DevExpress.XtraBars.BarEditItem = Nothing
+            For Each i As DevExpress.XtraBars.BarItem In f.Z_BarManager.Items
+                If i.Name = "CoLista" Then combo = DirectCast(i, DevExpress.XtraBars.BarEditItem)
+            Next
             Dim items = DirectCast(combo.Edit, DevExpress.XtraEditors.Repository.RepositoryItemComboBox).Items
             Assert.Equal(3, items.Count)
             combo.EditValue = "L1: Míos"
