@@ -540,4 +540,236 @@ Partial Public Class __Maestro
     End Try
 
   End Function
+  ''' <summary>
+  ''' OBSOLETO Rellena un layoutControl llamado LC  -con los campos del maestro y prepara el tratamiento de los controles. Devuelve True al terminar
+  ''' </summary>
+  Public Function WinRellenaLayout_OLD(LC As DevExpress.XtraLayout.LayoutControl,
+                                   Codigo As String,
+                                   Optional Campos As String = "",
+                                   Optional Filtro As String = "",
+                                   Optional ByRef Condi As String = "",
+                                   Optional ByRef CamposEvdebex As SL.__DB.__Info.EvdebexCampos() = Nothing,
+                                   Optional ByRef Titulo As String = "",
+                                   Optional Subrutina_TextChanged As System.EventHandler = Nothing,
+                                   Optional Subrutina_Enter As System.EventHandler = Nothing,
+                                   Optional Subrutina_Leave As System.EventHandler = Nothing) As Boolean
+
+    Try
+
+      If Campos = "" Then
+        Campos = "*"
+      End If
+
+      Dim Id As Integer = 0
+      Dim EsNuevo As Boolean
+      If Me.CampoId = "" Then
+        If Codigo = "" Then
+          EsNuevo = True
+        Else
+          EsNuevo = False
+          Id = 0
+        End If
+      Else 'hay campoID y Codigo
+
+        If Codigo = "" Then
+          EsNuevo = True
+        Else
+          Id = DimeId(Codigo)
+          EsNuevo = False
+        End If
+      End If
+
+      ' Without an Id column, or with no Id found, the record is located by its code.
+      If Id = 0 Or Me.CampoId = "" Then
+        Condi = Condicion(Codigo)
+      Else
+        Condi = Condicion(Id)
+      End If
+      CamposEvdebex = Database.Info.CamposDefinicion(Campos, Tabla)
+
+      Dim fila As DataRow
+      If EsNuevo Then 'es nuevo, lo presentamos en blanco
+        Select Case Idioma
+          Case "en"
+            Titulo = "New item: " & DescripcionMaestro
+          Case Else
+            Titulo = "Nuevo registro: " & DescripcionMaestro
+        End Select
+
+        fila = Nothing
+        ' New records have no condition, so the ByRef caller receives an empty Condi.
+        Condi = ""
+      Else
+        Select Case Idioma
+          Case "en"
+            Titulo = "Edit item: " & DescripcionMaestro
+          Case Else
+            Titulo = "Edición de registro: " & DescripcionMaestro
+        End Select
+        If Id <> 0 And Me.CampoId <> "" Then
+          Condi = Condicion(Id)
+        End If
+
+
+        If Codigo <> "" Then
+          If Condi = "" Then
+            Condi = Condicion(Codigo)
+          End If
+        End If
+
+        Titulo &= "  -  " & Condi
+        fila = Registro_C(Condi, , Campos)
+
+        ' A missing record is an error, with the message in the current language.
+        If fila Is Nothing Then
+          Select Case Idioma
+            Case "en"
+              Throw New Exception("Item not found " & Condi)
+            Case Else
+              Throw New Exception("Registro no encontrado " & Condi)
+          End Select
+
+        End If
+      End If
+
+      Dim GrupoId As DevExpress.XtraLayout.LayoutControlGroup = Nothing
+      Dim Tabs As DevExpress.XtraLayout.TabbedControlGroup = Nothing
+      Dim GrupoInicial As DevExpress.XtraLayout.LayoutControlGroup = Nothing
+      Dim GrupoObservaciones As DevExpress.XtraLayout.LayoutControlGroup = Nothing
+      Dim GrupoLogs As DevExpress.XtraLayout.LayoutControlGroup = Nothing
+
+
+      DorraLor.ClXtraEditors.Layout.GeneraGruposPorDefecto(LC, Me.NombreMaestro, GrupoId, Tabs, GrupoInicial, GrupoObservaciones, GrupoLogs)
+
+      For n As Integer = 0 To CamposEvdebex.GetUpperBound(0)
+
+        Dim campoEvdebex As SL.__DB.__Info.EvdebexCampos = CamposEvdebex(n)
+        Dim Campo As String = campoEvdebex.campo
+        Dim Grupo As DevExpress.XtraLayout.LayoutControlGroup = Nothing
+
+        Dim Tab As String = campoEvdebex.tab
+        Dim GrupoNombre As String = campoEvdebex.grupo
+
+
+        ' A field's own tab or group takes priority; if the lookup fails the field falls back to
+        ' the groups chosen by column name.
+        If GrupoNombre <> "" Or Tab <> "" Then
+          Try
+            Grupo = DorraLor.ClXtraEditors.Layout.DimeGrupo(LC.Root, Tab, GrupoNombre)
+
+          Catch ex As Exception
+            Grupo = Nothing
+          End Try
+        End If
+
+
+        If Grupo Is Nothing Then
+          Select Case Campo.ToUpper
+
+            Case Me.CampoNombre.ToUpper, Me.CampoCodigo.ToUpper, Me.CampoId.ToUpper
+              Grupo = GrupoId
+
+            Case Me.CampoObservaciones.ToUpper
+              Grupo = GrupoObservaciones
+
+            Case Me.CampoFechaCrea.ToUpper, Me.CampoUsuarioCrea.ToUpper, Me.CampoFechaModifica.ToUpper, Me.CampoUsuarioModifica.ToUpper, Me.CampoFechaAnulacion.ToUpper, Me.CampoUsuarioAnulacion.ToUpper
+
+              Grupo = GrupoLogs
+
+            Case Else
+              Grupo = GrupoInicial
+
+          End Select
+        End If
+
+        ' Key fields always go to the Id group, even if a tab or group was set for them.
+        Dim EsClaveNovedades As Boolean = False
+        For Each c As String In Me.CamposCodigo
+          If c.ToUpper = Campo.ToUpper Then
+            Grupo = GrupoId
+            EsClaveNovedades = True
+          End If
+        Next
+
+        If campoEvdebex.esClave = True Then EsClaveNovedades = True
+
+        Dim tituloCampo As String = campoEvdebex.titulo
+        If tituloCampo = "" Then
+          tituloCampo = Campo
+        End If
+        Dim value As Object
+        If fila Is Nothing Then
+          value = Nothing
+        Else
+          value = fila(Campo)
+        End If
+        Dim Control As Control
+        Control = GeneraControl_OLD(CamposEvdebex, EsNuevo, n, value, EsClaveNovedades, Filtro)
+
+        If Subrutina_TextChanged IsNot Nothing Then
+          AddHandler Control.TextChanged, Subrutina_TextChanged
+        End If
+
+        If Subrutina_Enter IsNot Nothing Then
+          AddHandler Control.Enter, Subrutina_Enter
+        End If
+
+        If Subrutina_Leave IsNot Nothing Then
+          AddHandler Control.Leave, Subrutina_Leave
+        End If
+
+
+        Dim Item As DevExpress.XtraLayout.LayoutControlItem = DorraLor.ClXtraEditors.Layout.NuevoItem(Grupo, tituloCampo, Campo, Control, n, , , , True)
+
+        ' A field with sqlSelectName gets a label on its right that shows the resolved name.
+        If campoEvdebex.sqlSelectName <> "" Then
+
+          Dim SqlLabel As Control = DorraLor.ClXtraEditors.GeneraControl(TiposEditor.Label,
+                               TiposDatos.Hotel,
+                               iTamaño_label:=0,
+                               ValorDefecto:="",
+                               Campo:=Campo,
+                               MaestroRelacionado:=Me.NombreMaestro,
+                               Value:="",
+                               DisplayMember:="",
+                               Readonly_:=False,
+                               ONValues:="",
+                               AllowNulls:=True,
+                               Formato:="",
+                               listValues:=Nothing,
+                               _db:=Nothing,
+                               Tabla_:="",
+                               SelectFields_:="",
+                               TablasFk:="",
+                               PKfk:="",
+                               Frase:="",
+                               Labels:="",
+                               n:=n)
+
+          Dim item2 As DevExpress.XtraLayout.LayoutControlItem = DorraLor.ClXtraEditors.Layout.NuevoItem(Grupo, " ", "L_" & Campo, SqlLabel, , Item,
+                          DevExpress.XtraLayout.Utils.InsertType.Right, DevExpress.XtraLayout.SizeConstraintsType.Custom, False)
+          DorraLor.ClXtraEditors.CargarFuncionesSqlMostrarNombre(Control, SqlLabel, Database)
+        End If
+
+      Next
+
+
+      ' Empty log and notes groups are hidden instead of shown blank.
+      If GrupoLogs.Items.Count = 0 Then
+        GrupoLogs.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
+      End If
+      If GrupoObservaciones.Items.Count = 0 Then
+        GrupoObservaciones.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
+      End If
+
+      ' The form opens on the initial tab.
+      Tabs.SelectedTabPage = GrupoInicial
+
+
+      Return True
+    Catch ex As Exception
+      Throw ex
+    End Try
+
+  End Function
 End Class
