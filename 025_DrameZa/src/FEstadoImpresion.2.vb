@@ -230,9 +230,6 @@ Partial Public Class FEstadoImpresion
         End Try
     End Function
 
-    Private _Doc_Actual As Integer
-    Private _Sec_Niveles As Integer
-
     Private Function ZI_AgregarSeccion(ByRef Secc() As _Sec_EnMarcha, Informe As __Informe, TipoSeccion As String, Seccion As Integer, ClaveSeccion As String, Condicion As String) As Boolean
         Try
             If Secc Is Nothing Then

@@ -6,7 +6,7 @@ Imports SW
 Imports StrExtensiones
 
 Partial Public Class FEstadoImpresion
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
 
     ''' <summary>

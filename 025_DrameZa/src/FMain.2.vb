@@ -1,6 +1,6 @@
 Imports SW
 
-Imports TallaVik
+Imports StrExtensiones
 
 Partial Public Class FMain
     Inherits System.Windows.Forms.Form
@@ -90,7 +90,7 @@ Partial Public Class FMain
 
     End Sub
 
-    Private Sub MeInformeSalir_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeInformeSalir_Click(sender As System.Object, e As System.EventArgs) Handles MeInformeSalir.Click
         Try
             Me.Close()
         Catch ex As Exception
@@ -98,7 +98,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub BInformeVistaPrevia_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BInformeVistaPrevia_Click(sender As System.Object, e As System.EventArgs) Handles BInformeVistaPrevia.Click, MeInformeVista.Click
 
 
         Try
@@ -144,7 +144,7 @@ Partial Public Class FMain
 
     End Function
 
-    Private Sub BInformeImprimir_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BInformeImprimir_Click(sender As System.Object, e As System.EventArgs) Handles BInformeImprimir.Click, MeImprimir.Click
 
         Try
             ImprimirInforme(False, True)
@@ -158,7 +158,7 @@ Partial Public Class FMain
     ''' Pressing the mouse picks the object under the pointer and starts either a move or a
     ''' rubber-band selection. A right click opens the object menu.
     ''' </summary>
-    Private Sub PP1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PP1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PP1.MouseDown
 
         Dim coordX As Single, coordy As Single, indice As Integer
 
@@ -233,7 +233,7 @@ Partial Public Class FMain
     ''' <summary>
     ''' Errors here are swallowed so that mouse moves never raise a message box.
     ''' </summary>
-    Private Sub PP1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PP1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PP1.MouseMove
 
         Dim xcoord As Double
         Dim ycoord As Double
@@ -496,7 +496,7 @@ Partial Public Class FMain
     End Function
 
 
-    Private Sub MeAcercaDe_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeAcercaDe_Click(sender As System.Object, e As System.EventArgs) Handles MeAcercaDe.Click
         Try
             Dim F As New FAcerca
             F.ShowDialog()
@@ -509,7 +509,7 @@ Partial Public Class FMain
     ''' The new database is saved to the file before connecting, so it is kept even if the
     ''' connection fails.
     ''' </summary>
-    Private Sub MeInformeConfig_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeInformeConfig_Click(sender As System.Object, e As System.EventArgs) Handles MeInformeConfig.Click
         Try
             Dim f As New FConfiguracion
             Dim Resp As System.Windows.Forms.DialogResult
@@ -564,7 +564,7 @@ Partial Public Class FMain
             Select Case Tipo
                 Case FTablas.Acciones.Tablas
                     Infor.LeerDatosTablas()
-                Case FTablas.Acciones.EstilosTexto, FTablas.Acciones.EstilosCamposInforme
+                Case FTablas.Acciones.EstilosGenerales, FTablas.Acciones.EstilosInforme
                     Infor.LeerDatosEstilos()
             End Select
             Return True
@@ -573,7 +573,7 @@ Partial Public Class FMain
         End Try
     End Function
 
-    Private Sub MeImprimirBuffer_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeImprimirBuffer_Click(sender As System.Object, e As System.EventArgs) Handles MeImprimirBuffer.Click
         Try
             ' The window state is captured before minimizing so it can be restored once the buffer
             ' view returns.
@@ -590,7 +590,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MeInformeAbrir_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeInformeAbrir_Click(sender As System.Object, e As System.EventArgs) Handles MeInformeAbrir.Click, BInformeAbrir.Click
         Try
             Dim Informe As String = ""
             Dim Nombre As String = ""

@@ -1,4 +1,4 @@
-Imports TallaVik
+Imports StrExtensiones
 
 Partial Public Class FMain
     Inherits Form
@@ -566,21 +566,21 @@ Partial Public Class FMain
     ''' <summary>
     ''' Scrolling only moves the viewport, so the selection is kept.
     ''' </summary>
-    Private Sub VS1_Scroll(sender As Object, e As ScrollEventArgs)
+    Private Sub VS1_Scroll(sender As Object, e As ScrollEventArgs) Handles VS1.Scroll
         DibujarInforme(TSeccion.Text.A_Integer, DibujarTodo, True)
     End Sub
 
-    Private Sub BDibujarActual_Click(sender As Object, e As EventArgs)
+    Private Sub BDibujarActual_Click(sender As Object, e As EventArgs) Handles BDibujarActual.Click
         DibujarTodo = False
         DibujarInforme(_SeccionActual, DibujarTodo, True)
     End Sub
 
-    Private Sub BDibujarTodo_Click(sender As Object, e As EventArgs)
+    Private Sub BDibujarTodo_Click(sender As Object, e As EventArgs) Handles BDibujarTodo.Click
         DibujarTodo = True
         DibujarInforme(_SeccionActual, DibujarTodo, True)
     End Sub
 
-    Private Sub HS1_Scroll(sender As Object, e As ScrollEventArgs)
+    Private Sub HS1_Scroll(sender As Object, e As ScrollEventArgs) Handles HS1.Scroll
         DibujarInforme(TSeccion.Text.A_Integer, DibujarTodo, True)
     End Sub
 
@@ -590,23 +590,23 @@ Partial Public Class FMain
 
 #Region "Acciones Informe"
 
-    Private Sub MeAyuda_Click(sender As Object, e As EventArgs)
+    Private Sub MeAyuda_Click(sender As Object, e As EventArgs) Handles MeAyuda.Click
         MsgBox("Archivo de ayuda no encontrado")
     End Sub
 
-    Private Sub MeEdEstilos_Click(sender As Object, e As EventArgs)
+    Private Sub MeEdEstilos_Click(sender As Object, e As EventArgs) Handles MeEdEstilos.Click
         MostrarListaDatos(FTablas.Acciones.EstilosGenerales)
     End Sub
 
-    Private Sub MeEdEstilosInf_Click(sender As Object, e As EventArgs)
+    Private Sub MeEdEstilosInf_Click(sender As Object, e As EventArgs) Handles MeEdEstilosInf.Click
         MostrarListaDatos(FTablas.Acciones.EstilosInforme)
     End Sub
 
-    Private Sub BInformeTablas_Click(sender As Object, e As EventArgs)
+    Private Sub BInformeTablas_Click(sender As Object, e As EventArgs) Handles BInformeTablas.Click, MeDatosTablas.Click
         MostrarListaDatos(FTablas.Acciones.Tablas)
     End Sub
 
-    Private Sub MeDesplazar_Click(sender As Object, e As EventArgs)
+    Private Sub MeDesplazar_Click(sender As Object, e As EventArgs) Handles MeDesplazar.Click
         Try
             ' Nothing opens unless there is a selection or a last object. Orden 0 passes the
             ' selection instead of a single object.
@@ -624,15 +624,15 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MeImpresora_Click(sender As Object, e As EventArgs)
+    Private Sub MeImpresora_Click(sender As Object, e As EventArgs) Handles MeImpresora.Click
         SW.Impresora.Mostrar(Nothing)
     End Sub
 
-    Private Sub MeInformeCerrar_Click(sender As Object, e As EventArgs)
+    Private Sub MeInformeCerrar_Click(sender As Object, e As EventArgs) Handles MeInformeCerrar.Click
         InformeCerrar()
     End Sub
 
-    Private Sub BInformePropiedades_Click(sender As Object, e As EventArgs)
+    Private Sub BInformePropiedades_Click(sender As Object, e As EventArgs) Handles BInformePropiedades.Click, MeInformeProp.Click
         InformePropiedades()
     End Sub
 

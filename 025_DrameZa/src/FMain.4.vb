@@ -1,5 +1,5 @@
 Imports SL
-Imports TallaVik
+Imports StrExtensiones
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraPrinting.Preview
 Partial Public Class FMain
@@ -55,7 +55,7 @@ Partial Public Class FMain
         End Try
     End Function
 
-    Private Sub MeSeccSeleccionar_Click(sender As Object, e As EventArgs)
+    Private Sub MeSeccSeleccionar_Click(sender As Object, e As EventArgs) Handles MeSeccSeleccionar.Click, BSeccionAbrir.Click
         Try
             Dim Mens As String = _db.WPantalla_SeleccionarUnDato("SELECT SECCION,NOMBRE,ORDEN_SECCION FROM ZI_SECCIONES WHERE " & Infor.DimeCondicionInforme("") & " ORDER BY ORDEN_SECCION", "Seleccione la sección", "")
             If Mens <> "" Then
@@ -252,7 +252,7 @@ Partial Public Class FMain
         End Try
     End Function
 
-    Private Sub TSeccion_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TSeccion_TextChanged(sender As Object, e As EventArgs) Handles TSeccion.TextChanged
         Try
             ' Text that is not a positive number disables the object menu and closes the section.
             _SeccionActual = TSeccion.Text.A_Integer
@@ -302,7 +302,7 @@ Partial Public Class FMain
         End If
         Return False
     End Function
-    Private Sub PP1_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub PP1_MouseUp(sender As Object, e As MouseEventArgs) Handles PP1.MouseUp
         Try
             Dim XF As Single
             Dim YF As Single
@@ -374,7 +374,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub PP1_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PP1_Paint(sender As Object, e As PaintEventArgs) Handles PP1.Paint
         Try
             ' Without a cached bitmap the report is redrawn in full. Otherwise the bitmap is
             ' copied and the drag overlays are painted on top of it.
@@ -453,7 +453,7 @@ Partial Public Class FMain
     End Sub
 
 
-    Private Sub MeEdCopiar_Click(sender As Object, e As EventArgs)
+    Private Sub MeEdCopiar_Click(sender As Object, e As EventArgs) Handles MeEdCopiar.Click, BCopiar.Click
         Try
             If Infor Is Nothing Then
                 Exit Sub

@@ -14,7 +14,7 @@ Partial Public Class FMain
 #End Region
 
 
-    Private Sub MeEdPegar_Click(sender As Object, e As EventArgs)
+    Private Sub MeEdPegar_Click(sender As Object, e As EventArgs) Handles MeEdPegar.Click, BPegar.Click
         Dim numCopiados As Integer = 0
         Try
             Dim AdO As Integer() = New Integer(1000) {}
@@ -140,7 +140,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MeObjPropiedades_Click(sender As Object, e As EventArgs)
+    Private Sub MeObjPropiedades_Click(sender As Object, e As EventArgs) Handles MeObjPropiedades.Click
         Dim num As Integer
         Try
             ' With more than one object selected, only the style is changed, for all of them at
@@ -204,7 +204,7 @@ Partial Public Class FMain
         End Try
     End Function
 
-    Private Sub MeClonar_Click(sender As Object, e As EventArgs)
+    Private Sub MeClonar_Click(sender As Object, e As EventArgs) Handles MeClonar.Click
         Try
 
             If Infor Is Nothing Then
@@ -238,7 +238,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MeCambiarCodigo_Click(sender As Object, e As EventArgs)
+    Private Sub MeCambiarCodigo_Click(sender As Object, e As EventArgs) Handles MeCambiarCodigo.Click
         Try
             Dim CodFinal As String = InputBox("Código final del informe")
             If CodFinal <> "" Then
@@ -265,7 +265,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MeDatosOrigen_Click(sender As Object, e As EventArgs)
+    Private Sub MeDatosOrigen_Click(sender As Object, e As EventArgs) Handles MeDatosOrigen.Click
         Try
             If Not Infor Is Nothing Then
                 Dim cons As String = "SELECT INFORME,CONEXION FROM ZI_INFORMES WHERE " & Infor.DimeCondicionInforme("")
@@ -280,7 +280,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MeInformeNuevo_Click(sender As Object, e As EventArgs)
+    Private Sub MeInformeNuevo_Click(sender As Object, e As EventArgs) Handles MeInformeNuevo.Click, BInformeNuevo.Click
         InformeNuevo()
     End Sub
 
@@ -296,56 +296,56 @@ Partial Public Class FMain
         End Try
     End Function
 
-    Private Sub BObjLinea_Click(sender As Object, e As EventArgs)
+    Private Sub BObjLinea_Click(sender As Object, e As EventArgs) Handles BObjLinea.Click, _MeObjNuevo_0.Click
         CrearObjeto("L")
     End Sub
 
 
-    Private Sub BObjMarco_Click(sender As Object, e As EventArgs)
+    Private Sub BObjMarco_Click(sender As Object, e As EventArgs) Handles BObjMarco.Click, _MeObjNuevo_1.Click
         CrearObjeto("M")
     End Sub
 
-    Private Sub BObjPagina_Click(sender As Object, e As EventArgs)
+    Private Sub BObjPagina_Click(sender As Object, e As EventArgs) Handles BObjPagina.Click, _MeObjNuevo_7.Click
         CrearObjeto("P")
     End Sub
 
-    Private Sub BObjSql_Click(sender As Object, e As EventArgs)
+    Private Sub BObjSql_Click(sender As Object, e As EventArgs) Handles BObjSql.Click, _MeObjNuevo_6.Click
         CrearObjeto("S")
     End Sub
 
-    Private Sub BObjTexto_Click(sender As Object, e As EventArgs)
+    Private Sub BObjTexto_Click(sender As Object, e As EventArgs) Handles BObjTexto.Click, _MeObjNuevo_4.Click
         CrearObjeto("T")
     End Sub
 
-    Private Sub BObjImagen_Click(sender As Object, e As EventArgs)
+    Private Sub BObjImagen_Click(sender As Object, e As EventArgs) Handles BObjImagen.Click, _MeObjNuevo_2.Click
         CrearObjeto("I")
     End Sub
 
-    Private Sub BObjFecha_Click(sender As Object, e As EventArgs)
+    Private Sub BObjFecha_Click(sender As Object, e As EventArgs) Handles BObjFecha.Click, _MeObjNuevo_3.Click
         CrearObjeto("F")
     End Sub
 
-    Private Sub BObjCampo_Click(sender As Object, e As EventArgs)
+    Private Sub BObjCampo_Click(sender As Object, e As EventArgs) Handles BObjCampo.Click, _MeObjNuevo_5.Click
         CrearObjeto("C")
     End Sub
 
-    Private Sub MeBorrarInforme_Click(sender As Object, e As EventArgs)
+    Private Sub MeBorrarInforme_Click(sender As Object, e As EventArgs) Handles MeBorrarInforme.Click
         InformeBorrar()
     End Sub
 
-    Private Sub BSeccionFlechaIzq_Click(sender As Object, e As EventArgs)
+    Private Sub BSeccionFlechaIzq_Click(sender As Object, e As EventArgs) Handles BSeccionFlechaIzq.Click
         ' Non-numeric text in TSeccion is converted by A_Integer. CambiarSeccionFlechas then moves
         ' TSeccion to the neighbouring section.
         Dim actual As Integer = TSeccion.Text.A_Integer
         CambiarSeccionFlechas(actual, 1)
     End Sub
 
-    Private Sub BSeccionFlechaDer_Click(sender As Object, e As EventArgs)
+    Private Sub BSeccionFlechaDer_Click(sender As Object, e As EventArgs) Handles BSeccionFlechaDer.Click
         Dim actual As Integer = TSeccion.Text.A_Integer
         CambiarSeccionFlechas(actual, 2)
     End Sub
 
-    Private Sub MeSeccPropiedades_Click(sender As Object, e As EventArgs)
+    Private Sub MeSeccPropiedades_Click(sender As Object, e As EventArgs) Handles MeSeccPropiedades.Click, BSeccionPropiedades.Click
         Try
             If _SeccionActual > 0 Then
                 Dim objeto As New FrmSeccion(Infor, _SeccionActual)
@@ -360,7 +360,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MeSeccNueva_Click(sender As Object, e As EventArgs)
+    Private Sub MeSeccNueva_Click(sender As Object, e As EventArgs) Handles MeSeccNueva.Click, BSeccionNueva.Click
         Try
             Dim objeto As New FrmSeccion(Infor, 0)
             objeto.ShowDialog()
@@ -369,7 +369,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MeSeccBorrar_Click(sender As Object, e As EventArgs)
+    Private Sub MeSeccBorrar_Click(sender As Object, e As EventArgs) Handles MeSeccBorrar.Click
         Try
             If _SeccionActual > 0 Then
                 If BorrarSeccion(_SeccionActual, False) Then
@@ -384,7 +384,7 @@ Partial Public Class FMain
 
     End Sub
 
-    Private Sub MeObjLista_Click(sender As Object, e As EventArgs)
+    Private Sub MeObjLista_Click(sender As Object, e As EventArgs) Handles MeObjLista.Click
         Try
             Dim tip As String = InputBox("Tipo de objeto:")
             ' An empty type lists every object in the section.
@@ -399,7 +399,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub BInformeVariables_Click(sender As Object, e As EventArgs)
+    Private Sub BInformeVariables_Click(sender As Object, e As EventArgs) Handles BInformeVariables.Click
         Try
             ' The aliases only rename grid columns. Informe is included so rows added in the grid
             ' can carry the report code.
@@ -410,7 +410,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MeObjBorrar_Click(sender As Object, e As EventArgs)
+    Private Sub MeObjBorrar_Click(sender As Object, e As EventArgs) Handles MeObjBorrar.Click
         Try
             If _haySeleccion Then
                 If MsgBox("¿Desea borrar los objetos seleccionados?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then

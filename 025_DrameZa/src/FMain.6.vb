@@ -95,7 +95,7 @@ Partial Public Class FMain
 			Util.MostrarError(ex, "")
 		End Try
 	End Function
-	Private Sub MeExportar_Click(sender As Object, e As EventArgs)
+	Private Sub MeExportar_Click(sender As Object, e As EventArgs) Handles MeExportar.Click
 		Try
 			Dim db As SW.__DB = Nothing
 			Dim F As New FConfiguracion
@@ -114,7 +114,7 @@ Partial Public Class FMain
 			Util.MostrarError(ex, "")
 		End Try
 	End Sub
-	Private Sub MeImportar_Click(sender As Object, e As EventArgs)
+	Private Sub MeImportar_Click(sender As Object, e As EventArgs) Handles MeImportar.Click
 		Try
 			' Import writes into the active connection, so it needs one.
 			If _db.Conectar = Nothing Then
@@ -173,7 +173,7 @@ Partial Public Class FMain
 			Util.MostrarError(ex, "")
 		End Try
 	End Sub
-	Private Sub PictX_Paint(sender As Object, e As PaintEventArgs)
+	Private Sub PictX_Paint(sender As Object, e As PaintEventArgs) Handles PictX.Paint
 		Try
 			e.Graphics.DrawImage(ImagenX, 0, 0)
 			e.Graphics.DrawLine(Pens.Red, X4st, 0, X4st, PictX.Height)
@@ -201,7 +201,7 @@ Partial Public Class FMain
 		Catch ex As Exception
 		End Try
 	End Sub
-	Private Sub PictY_Paint(sender As Object, e As PaintEventArgs)
+	Private Sub PictY_Paint(sender As Object, e As PaintEventArgs) Handles PictY.Paint
 		Try
 			e.Graphics.DrawImage(ImagenY, 0, 0)
 			e.Graphics.DrawLine(Pens.Red, 0, Y4st, PictY.Width, Y4st)
@@ -250,7 +250,7 @@ Partial Public Class FMain
 		End Try
 	End Function
 
-	Private Sub ImportarXMLMenuItem_Click(sender As Object, e As EventArgs)
+	Private Sub ImportarXMLMenuItem_Click(sender As Object, e As EventArgs) Handles ImportarXMLMenuItem.Click
 		Try
 			Dim control As New ControlImpresion(_db)
 			Dim Informe As String = ""
@@ -313,7 +313,7 @@ Partial Public Class FMain
 		End Try
 	End Sub
 
-	Private Sub ExportarXmlMenuItem_EnabledChanged(sender As Object, e As EventArgs)
+	Private Sub ExportarXmlMenuItem_EnabledChanged(sender As Object, e As EventArgs) Handles ExportarXmlMenuItem.EnabledChanged
 		Try
 			' The sub-items follow the enabled state of the parent export menu.
 			ExportarXMLActualMenuItem.Enabled = ExportarXmlMenuItem.Enabled

@@ -1,7 +1,7 @@
 Imports SW.Form.__Eventos
 Imports SW.Form.Posicion
 Imports SL.__DB.SQL
-Imports TallaVik.Extensiones
+Imports StrExtensiones.Extensiones
 Imports st = SW.Util
 
 ''' <summary>
