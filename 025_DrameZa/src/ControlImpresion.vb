@@ -159,7 +159,7 @@ Public Class ControlImpresion
                 If baseDatos = "" Then
                     ''Buscar el dato en la BBDD central
                     Dim T As DataTable = DB.Info.BasesDeDatos
-                    Dim F As New FGridLista(FGridLista.Accion.Elegir_registro, T, "BasesDatos", "Defecto", _
+                    Dim F As New FGridLista(FGridLista.Accion.Seleccion, T, "BasesDatos", "Defecto", _
                                             "Seleccione base de datos", False, baseDatos)
                     If F.ShowDialog() = DialogResult.OK Then
                         ' The first column of the chosen row is taken as the database name.

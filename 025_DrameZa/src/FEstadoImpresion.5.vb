@@ -60,7 +60,7 @@ Partial Public Class FEstadoImpresion
                         Me.LObjeto.Refresh()
 
                         If n / 10 = Int(n / 10) Then
-                            Select Case i
+                            Select Case _EstadoRueda
                                 Case 0
                                     _ImRueda_0.Visible = False
                                     _ImRueda_1.Visible = True
@@ -328,7 +328,7 @@ Partial Public Class FEstadoImpresion
 
                                     If obj_ColorNegativo = Color.FromArgb(255, 0, 0, 0) Then obj_ColorNegativo = Color.Transparent
 
-                                    Dim miXG As String = _ColDocs.recursos.DimeValor(_InformeActual.Informe, obj.Seccion, obj.Objeto, SL.__Recursos.tipos.Grafico)
+                                    Dim miXG As String = _ColDocs.recursos.DimeValor(_InformeActual.Informe, obj.Seccion, obj.Objeto, __Recursos.tipos.Grafico)
 
                                     'le paso las coordenas en mm
                                     DX_DibujarGrafico(PS.Graph, obj_ix1 * 10, _DX_YinicioPagina_mm + obj_iy1 * 10, obj_ix2 * 10, _DX_YinicioPagina_mm + obj_iy2 * 10, miXG, Texto, obj_Formato, obj_Giro, AligmentH)

@@ -4,7 +4,7 @@ Imports SL.Dibujo
 Imports System.Windows.Forms
 Imports SL.Str
 Imports _Dib = SL.Dibujo
-Imports _Imp = ControlImpresion
+Imports _Imp = DrameZa.ControlImpresion
 Imports _Pre = DevExpress.XtraPrinting
 Imports _Ve = SL.VariableEntera
 Imports _Vt = SL.VariableTexto

@@ -39,7 +39,7 @@ Public Class FObjetoPropiedades
   End Sub
   Private Sub FObjetoPropiedades_Load(sender As Object, e As EventArgs) Handles MyBase.Load
     Try
-      ColocarEventosSeleccionarF12(TEstilo)
+      SW.Form.__Eventos.ColocarEventosSeleccionarF12(TEstilo)
 
       CoFormato.Items.Add("#,###,###,##0.00")
       CoFormato.Items.Add("#,###,###,##0.00##")

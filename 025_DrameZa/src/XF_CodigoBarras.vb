@@ -66,7 +66,7 @@ Public Class XF_CodigoBarras
         Try
             ' Only the module box gets the comma correction before it is parsed as a decimal.
             SW.Form.__Eventos.__KeyPress_CorrigeComa(TModulo)
-            DorraLor.ClXtraEditors.ComboBoxEdit.ComboRellenar(CoVariable, {"N1", "+N1", "N2", "+N2"})
+            DorraLor.ClXtraEditors.ComboBoxEdit.ComboRellenar(CoVariable, {"N1", "+N1", "N2", "+N2"}, True)
             __CodigoBarras.__RellenaCombo(CoFormato)
             ' Fields are filled before the rest of Load runs, so their change handlers already
             ' update the preview.
