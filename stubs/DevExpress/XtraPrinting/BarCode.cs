@@ -61,14 +61,14 @@ namespace DevExpress.XtraPrinting
             float w = swap ? r.Height : r.Width, h = swap ? r.Width : r.Height;
             var pat = (gen ?? new Code128Generator()).Pattern(text);
             int total = 0; foreach (var x in pat) total += x;
-            float textH = showText ? g.MeasureString("0", font).Height : 0;
+            float textH = showText ? TextoGdi.LineHeight(g, font) : 0;
             float m = autoModule || module <= 0 ? w / Math.Max(1, total) : Math.Min(module * GraphicsUnitConverter.Dpi(g.PageUnit) / 100f, w / Math.Max(1, total));
             float x0 = -total * m / 2, y0 = -h / 2, barH = Math.Max(1, h - textH);
             using (var b = new SolidBrush(fore))
             {
                 bool bar = true; float x = x0;
                 foreach (var n in pat) { if (bar) g.FillRectangle(b, x, y0, n * m, barH); x += n * m; bar = !bar; }
-                if (showText) g.DrawString(text ?? "", font, b, new RectangleF(-w / 2, y0 + barH, w, textH), new StringFormat { Alignment = StringAlignment.Center });
+                if (showText) TextoGdi.DrawString(g, text ?? "", font, b, new RectangleF(-w / 2, y0 + barH, w, textH), new StringFormat { Alignment = StringAlignment.Center });
             }
             g.Restore(st);
         }
