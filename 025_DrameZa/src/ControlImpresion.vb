@@ -272,7 +272,7 @@ Public Class ControlImpresion
                 If configuracion.GenerarPdf Then
                     ''Si se ha marcado la opción de enviar por correo
                     If configuracion.EnviarMailPdf Then
-                        Dim Correo As New SW.frmEmail("", "", "", "", "", configuracion.ArchivoPdf)
+                        Dim Correo As New SW.frmEmail("", "", "", "", "", "", {configuracion.ArchivoPdf})
                         Correo.ShowDialog()
                     End If
 

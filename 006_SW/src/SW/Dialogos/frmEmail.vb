@@ -70,7 +70,7 @@ Public Class frmEmail
                 For Each a In TArchivos.Text.Split({";"c, ","c}, StringSplitOptions.RemoveEmptyEntries)
                     If a.Trim <> "" Then m.Attachments.Add(New Attachment(a.Trim))
                 Next
-                Using c As SmtpClient = If(TSmtpServidor.Text.Trim = "", New SmtpClient, New SmtpClient(TSmtpServidor.Text.Trim))
+                Using c As SmtpClient = SL.ClienteSmtp.NuevoClienteSmtp(TSmtpServidor.Text)
                     c.Send(m)
                 End Using
             End Using

@@ -1,5 +1,5 @@
 // Added for 025_DrameZa (report preview with no printer installed): Mono's print preview needs a valid printer, so
-// without one the preview window shows the pages of the document as pictures, one under the other.
+// without one the preview window shows the pages of the document as pictures, one under the other (Escape closes it).
 using System;
 using System.Drawing;
 using System.Windows.Forms;
@@ -22,6 +22,8 @@ namespace DevExpress.XtraPrinting
                 panel.Controls.Add(new PictureBox { Image = bmp, SizeMode = PictureBoxSizeMode.AutoSize, Margin = new Padding(10) });
             }
             f.Controls.Add(panel);
+            f.KeyPreview = true;
+            f.KeyDown += (s, e) => { if (e.KeyCode == Keys.Escape) f.Close(); };
             return f;
         }
     }

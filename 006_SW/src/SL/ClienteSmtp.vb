@@ -1,0 +1,20 @@
+Imports System.Net.Mail
+
+Namespace SL
+    ''' <summary>
+    ''' An SMTP client with the program's mailSettings (.config) applied: Mono's SmtpClient reads no
+    ''' delivery method from the .config, so a pickup directory set there is applied here.
+    ''' </summary>
+    Public Module ClienteSmtp
+        Public Function NuevoClienteSmtp(Optional servidor As String = "") As SmtpClient
+            Dim c As SmtpClient = If(String.IsNullOrWhiteSpace(servidor), New SmtpClient, New SmtpClient(servidor.Trim))
+            Dim cfg = TryCast(Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), Net.Configuration.SmtpSection)
+            If cfg IsNot Nothing AndAlso String.IsNullOrWhiteSpace(servidor) AndAlso cfg.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then
+                c.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory
+                c.PickupDirectoryLocation = cfg.SpecifiedPickupDirectory.PickupDirectoryLocation
+                IO.Directory.CreateDirectory(c.PickupDirectoryLocation)
+            End If
+            Return c
+        End Function
+    End Module
+End Namespace
