@@ -159,7 +159,7 @@ Public Class ControlImpresion
                 If baseDatos = "" Then
                     ''Buscar el dato en la BBDD central
                     Dim T As DataTable = DB.Info.BasesDeDatos
-                    Dim F As New FGridLista(FGridLista.Accion.Elegir_registro, T, "BasesDatos", "Defecto", _
+                    Dim F As New FGridLista(FGridLista.Accion.Seleccion, T, "BasesDatos", "Defecto", _
                                             "Seleccione base de datos", False, baseDatos)
                     If F.ShowDialog() = DialogResult.OK Then
                         ' The first column of the chosen row is taken as the database name.
@@ -272,7 +272,7 @@ Public Class ControlImpresion
                 If configuracion.GenerarPdf Then
                     ''Si se ha marcado la opción de enviar por correo
                     If configuracion.EnviarMailPdf Then
-                        Dim Correo As New SW.frmEmail("", "", "", "", "", configuracion.ArchivoPdf)
+                        Dim Correo As New SW.frmEmail("", "", "", "", "", "", {configuracion.ArchivoPdf})
                         Correo.ShowDialog()
                     End If
 
