@@ -110,11 +110,11 @@ Public Class ClGeneradorArchivos
 
                 ' Tab-separated field/value pairs. ORDEN starts equal to the new section number,
                 ' which is the highest plus 1.
-                Dim sqlNuevo As String = "CODIGO" & vbTab & plantilla
+                Dim sqlNuevo As String = "CODIGO" & vbTab & db.SQL.PonComillas(plantilla)
                 sqlNuevo &= vbTab & "SECCION" & vbTab & nuevaSeccion.ToString
                 sqlNuevo &= vbTab & "ORDEN" & vbTab & nuevaSeccion.ToString
-                sqlNuevo &= vbTab & "NOMBRE" & vbTab & nombre
-                sqlNuevo &= vbTab & "TIPO" & vbTab & "N"
+                sqlNuevo &= vbTab & "NOMBRE" & vbTab & db.SQL.PonComillas(nombre)
+                sqlNuevo &= vbTab & "TIPO" & vbTab & "'N'"
 
 
                 If db.NuevoRegistro("ZE_EXPORT_SECC", sqlNuevo, True, "") Then

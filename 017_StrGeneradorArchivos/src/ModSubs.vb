@@ -99,8 +99,8 @@ Module ModSubs
                         If Definicion <> "" Then
                             Dim C As String
                             ' Field list is tab separated as name, value, name, value.
-                            C = "CODIGO" & vbTab & Codigo
-                            C = C & vbTab & "NOMBRE" & vbTab & Definicion
+                            C = "CODIGO" & vbTab & db.SQL.PonComillas(Codigo)
+                            C = C & vbTab & "NOMBRE" & vbTab & db.SQL.PonComillas(Definicion)
                             If InStr(Definicion, vbTab) > 0 Then
                                 Definicion = Definicion.Replace(vbTab, "##{TAB}##")
                             End If

@@ -4071,7 +4071,7 @@ CREATE TABLE ZA_COLUMNAS (
 );
 
 CREATE TABLE ZE_EXPORT_CAB (
-    CODIGO varchar(20),
+    CODIGO varchar(20) NOT NULL,
     Nombre varchar(100),
     ARCHIVO varchar(100),
     CONDICION text,
@@ -4088,9 +4088,9 @@ CREATE TABLE ZE_EXPORT_CAB (
     CONEX_TIPO varchar(50),
     CONEX_CADENA varchar(50),
     CONEX_SQLTABLAS varchar(50),
-    CONEX_FMT_FECHAS datetime,
+    CONEX_FMT_FECHAS varchar(50),
     CONEX_FMT_F_HORAS varchar(50),
-    CONEX_DELIM_FECHAS datetime,
+    CONEX_DELIM_FECHAS varchar(50),
     CONEX_COMODIN varchar(50),
     PREGUNTAR_ARCHIVO varchar(50),
     DESTINO_BBDD varchar(100),
@@ -4099,9 +4099,9 @@ CREATE TABLE ZE_EXPORT_CAB (
     DEST_TIPO varchar(50),
     DEST_CADENA varchar(50),
     DEST_SQLTABLAS varchar(50),
-    DEST_FMT_FECHAS datetime,
+    DEST_FMT_FECHAS varchar(50),
     DEST_FMT_F_HORAS varchar(50),
-    DEST_DELIM_FECHAS datetime,
+    DEST_DELIM_FECHAS varchar(50),
     DEST_COMODIN varchar(50),
     ENVIAR_LPT varchar(50),
     PROGRAMA_OK varchar(50),
@@ -4125,13 +4125,14 @@ CREATE TABLE ZE_EXPORT_CAB (
     CODIFICACION varchar(20),
     VISUALIZAR varchar(50),
     BORRAR_VACIO varchar(50),
-    CAPITULO varchar(50)
+    CAPITULO varchar(50),
+    PRIMARY KEY (CODIGO)
 );
 
 CREATE TABLE ZE_EXPORT_OBJ (
-    OBJETO int,
-    CODIGO varchar(20),
-    SECCION int,
+    OBJETO int NOT NULL,
+    CODIGO varchar(20) NOT NULL,
+    SECCION int NOT NULL,
     Orden int,
     TIPO varchar(20),
     VALOR text,
@@ -4144,12 +4145,13 @@ CREATE TABLE ZE_EXPORT_OBJ (
     ALINEACION varchar(50),
     CARACTER_RELLENO varchar(50),
     CONDICION text,
-    ES_FECHA datetime
+    ES_FECHA bit,
+    PRIMARY KEY (CODIGO, SECCION, OBJETO)
 );
 
 CREATE TABLE ZE_EXPORT_SECC (
-    SECCION int,
-    CODIGO varchar(20),
+    SECCION int NOT NULL,
+    CODIGO varchar(20) NOT NULL,
     ORDEN int,
     NOMBRE varchar(100),
     TIPO varchar(20),
@@ -4172,7 +4174,8 @@ CREATE TABLE ZE_EXPORT_SECC (
     CAMPO_UNICO varchar(50),
     MIN_LINEAS varchar(50),
     MAX_LINEAS varchar(50),
-    ISQL text
+    ISQL text,
+    PRIMARY KEY (CODIGO, SECCION)
 );
 
 CREATE TABLE ZX_Campos (

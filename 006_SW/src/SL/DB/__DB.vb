@@ -467,8 +467,8 @@ Namespace SL
             End Try
         End Function
 
-        ''' <summary>INSERT from tab-separated pairs "CAMPO&lt;TAB&gt;literal" whose values are already SQL literals.</summary>
-        Public Function NuevoRegistro(tabla As String, camposValores As String, Optional mostrarError As Boolean = True, Optional ByRef mensajeError As String = "") As Integer
+        ''' <summary>INSERT from tab-separated pairs "CAMPO&lt;TAB&gt;literal" whose values are already SQL literals. True when the row went in (its callers test it).</summary>
+        Public Function NuevoRegistro(tabla As String, camposValores As String, Optional mostrarError As Boolean = True, Optional ByRef mensajeError As String = "") As Boolean
             Dim partes() As String = If(camposValores, "").Split(ControlChars.Tab)
             Dim cols As New List(Of String), vals As New List(Of String)
             For i As Integer = 0 To partes.Length - 2 Step 2
@@ -478,12 +478,12 @@ Namespace SL
             Next
             Try
                 Using cmd As DbCommand = NuevoComando("")
-                    Return Insertar(cmd, tabla, cols, vals, mostrarError, mensajeError)
+                    Return Insertar(cmd, tabla, cols, vals, mostrarError, mensajeError) <> 0
                 End Using
             Catch ex As Exception
                 mensajeError = ex.Message
                 If mostrarError Then MostrarErrorSql(ex, tabla)
-                Return 0
+                Return False
             End Try
         End Function
 
