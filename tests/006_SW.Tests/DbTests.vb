@@ -32,7 +32,7 @@ Public Class DbTests
     Public Sub EscribirYLeer()
         Assert.Equal(1, Nuevo("A1", "Uno", 10.5D, New Date(2024, 1, 31, 13, 45, 0)))
         Assert.Equal(2, Nuevo("B2", Nothing, DBNull.Value, Date.MinValue))
-        Assert.NotEqual(0, _db.NuevoRegistro("T_Pruebas", "Codigo" & vbTab & _db.SQL.PonComillas("C3") & vbTab & "Importe" & vbTab & _db.SQL.A_Numero(2.25)))
+        Assert.True(_db.NuevoRegistro("T_Pruebas", "Codigo" & vbTab & _db.SQL.PonComillas("C3") & vbTab & "Importe" & vbTab & _db.SQL.A_Numero(2.25)))
 
         Dim dt As DataTable = _db.DataTable("SELECT TOP 2 Id, Codigo + '-' + Nombre AS Texto, Importe, Activo, Fecha FROM T_Pruebas WITH (NOLOCK) ORDER BY Id", Nothing, "Table", False)
         Assert.Equal(2, dt.Rows.Count)
@@ -77,7 +77,7 @@ Public Class DbTests
         Assert.Null(_db.DataTable("SELECT * FROM NoExiste", Nothing, "Table", False))
         Assert.Equal(0, _db.EjecutarSql("UPDATE T_Pruebas SET Nombre='z' WHERE Id=1", False))
         Dim mensaje As String = ""
-        Assert.Equal(0, _db.NuevoRegistro("T_Pruebas", "Nombre" & vbTab & "'sin código'", False, mensaje))
+        Assert.False(_db.NuevoRegistro("T_Pruebas", "Nombre" & vbTab & "'sin código'", False, mensaje))
         Assert.NotEqual("", mensaje)
     End Sub
 
