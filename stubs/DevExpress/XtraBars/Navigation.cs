@@ -1,5 +1,5 @@
-// Stand-in for DevExpress.XtraBars.Navigation (AccordionControl, shown as a Windows Forms TreeView), XtraTabbedMdi (the MDI children
-// stay ordinary MDI windows), Utils.Animation and the splash screen form.
+// Stand-in for DevExpress.XtraBars.Navigation (AccordionControl, shown as a Windows Forms TreeView), XtraTabbedMdi (a tab strip over the MDI
+// children), Utils.Animation, the splash screen form, the alert window and the digital signature enum.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -81,7 +81,6 @@ namespace DevExpress.XtraBars.Navigation
     public partial class AccordionOptionsMinimizing
     {
         public AccordionControlState State { get; set; }
-        public bool AllowMinimizeMode { get; set; } = true;
     }
 
     /// <summary>A menu of groups and items. A group asks for its content (ExpandStateChanging) when it is opened.</summary>
@@ -110,8 +109,6 @@ namespace DevExpress.XtraBars.Navigation
         public AccordionControlViewType ViewType { get; set; }
         public ShowFilterControl ShowFilterControl { get; set; }
         public AccordionOptionsMinimizing OptionsMinimizing { get; } = new AccordionOptionsMinimizing();
-        public bool AllowItemSelection { get; set; }
-        public AccordionControlElement SelectedElement { get => tree.SelectedNode?.Tag as AccordionControlElement; set { if (value?.Node != null) tree.SelectedNode = value.Node; } }
         public event ElementClickEventHandler ElementClick;
         public event ExpandStateChangingEventHandler ExpandStateChanging;
         public event FilterContentEventHandler FilterContent;
@@ -154,15 +151,74 @@ namespace DevExpress.XtraBars.Navigation
 
 namespace DevExpress.XtraTabbedMdi
 {
-    /// <summary>Tabbed MDI: the MDI children stay ordinary MDI windows of MdiParent.</summary>
+    public partial class XtraMdiTabPage
+    {
+        internal XtraMdiTabPage(Form child) { MdiChild = child; }
+        public Form MdiChild { get; }
+        public string Text => MdiChild.Text;
+    }
+    public partial class MdiTabPageEventArgs : EventArgs
+    {
+        public MdiTabPageEventArgs(XtraMdiTabPage page) { Page = page; }
+        public XtraMdiTabPage Page { get; }
+    }
+    public delegate void MdiTabPageEventHandler(object sender, MdiTabPageEventArgs e);
+
+    /// <summary>Tabbed MDI: a tab strip over the MDI area lists the children of MdiParent (maximized windows); choosing a tab activates its window.</summary>
     public partial class XtraTabbedMdiManager : Component, ISupportInitialize
     {
-        public XtraTabbedMdiManager() { }
-        public XtraTabbedMdiManager(IContainer container) { container?.Add(this); }
-        public Form MdiParent { get; set; }
+        Form parent; readonly TabControl tabs = new TabControl { Dock = DockStyle.Top, Height = 24, Visible = false };
+        bool syncing;
+        public XtraTabbedMdiManager() { tabs.SelectedIndexChanged += (s, e) => { if (!syncing && tabs.SelectedTab?.Tag is XtraMdiTabPage p) p.MdiChild.Activate(); }; }
+        public XtraTabbedMdiManager(IContainer container) : this() { container?.Add(this); }
+        public List<XtraMdiTabPage> Pages { get; } = new List<XtraMdiTabPage>();
+        public XtraTab.PageAppearances AppearancePage { get; } = new XtraTab.PageAppearances();
+        public event MdiTabPageEventHandler PageAdded;
+        public event MdiTabPageEventHandler PageRemoved;
+        public event EventHandler SelectedPageChanged;
+        public Form MdiParent
+        {
+            get => parent;
+            set
+            {
+                if (parent != null) parent.MdiChildActivate -= OnChildActivate;
+                parent = value;
+                if (value != null) { value.MdiChildActivate += OnChildActivate; if (!value.Controls.Contains(tabs)) value.Controls.Add(tabs); }
+            }
+        }
+        void OnChildActivate(object s, EventArgs e)
+        {
+            var child = parent.ActiveMdiChild;
+            if (child != null && Pages.All(p => p.MdiChild != child))
+            {
+                var page = new XtraMdiTabPage(child); Pages.Add(page);
+                child.WindowState = FormWindowState.Maximized;
+                child.FormClosed += (a, b) => { Pages.Remove(page); Sync(); PageRemoved?.Invoke(this, new MdiTabPageEventArgs(page)); };
+                child.TextChanged += (a, b) => Sync();
+                PageAdded?.Invoke(this, new MdiTabPageEventArgs(page));
+            }
+            Sync();
+            SelectedPageChanged?.Invoke(this, EventArgs.Empty);
+        }
+        void Sync()
+        {
+            syncing = true;
+            try
+            {
+                tabs.TabPages.Clear();
+                foreach (var p in Pages) { var t = new TabPage(p.Text) { Tag = p }; tabs.TabPages.Add(t); if (p.MdiChild == parent?.ActiveMdiChild) tabs.SelectedTab = t; }
+                tabs.Visible = Pages.Count > 0;
+                // under the other top-docked bars (ribbon, menus): in front of the frontmost of them
+                if (parent != null && tabs.Parent == parent)
+                {
+                    int front = parent.Controls.Cast<Control>().Where(c => c != tabs && c.Dock == DockStyle.Top && c.Visible).Select(c => parent.Controls.GetChildIndex(c)).DefaultIfEmpty(-1).Min();
+                    if (front >= 0 && parent.Controls.GetChildIndex(tabs) > front) parent.Controls.SetChildIndex(tabs, front);
+                }
+            }
+            finally { syncing = false; }
+        }
         public Utils.ToolTipController ToolTipController { get; set; }
         public XtraTab.ClosePageButtonShowMode ClosePageButtonShowMode { get; set; }
-        public Utils.DefaultBoolean ShowHeaderFocus { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -182,4 +238,50 @@ namespace DevExpress.XtraSplashScreen
         public SplashScreen() { FormBorderStyle = FormBorderStyle.None; StartPosition = FormStartPosition.CenterScreen; ShowInTaskbar = false; }
         public virtual void ProcessCommand(Enum cmd, object arg) { }
     }
+}
+
+namespace DevExpress.XtraBars.Alerter
+{
+    public enum AlertFormLocation { TopLeft, TopRight, BottomLeft, BottomRight }
+    public partial class AlertClickEventArgs : EventArgs
+    {
+        public AlertClickEventArgs(string caption, string text, string hotTrackedText) { Caption = caption; Text = text; HotTrackedText = hotTrackedText; }
+        public string Caption { get; }
+        public string Text { get; }
+        public string HotTrackedText { get; }
+    }
+    public delegate void AlertClickEventHandler(object sender, AlertClickEventArgs e);
+
+    /// <summary>A small window that shows a caption and a text for a while in a corner of the screen.</summary>
+    public partial class AlertControl : Component
+    {
+        public AlertControl() { }
+        public AlertControl(IContainer container) { container?.Add(this); }
+        public int AutoFormDelay { get; set; } = 5000;
+        public AlertFormLocation FormLocation { get; set; } = AlertFormLocation.BottomRight;
+        public event AlertClickEventHandler AlertClick;
+        public void Show(Form owner, string caption, string text) => Show(owner, caption, text, "", null);
+        public void Show(Form owner, string caption, string text, string hotTrackedText, Image image)
+        {
+            var f = new Form { FormBorderStyle = FormBorderStyle.FixedToolWindow, ShowInTaskbar = false, TopMost = true, Text = caption, Size = new Size(320, 120), StartPosition = FormStartPosition.Manual };
+            var l = new Label { Dock = DockStyle.Fill, Text = text + (string.IsNullOrEmpty(hotTrackedText) ? "" : Environment.NewLine + hotTrackedText), Padding = new Padding(6) };
+            if (image != null) { l.Image = image; l.ImageAlign = ContentAlignment.MiddleLeft; }
+            l.Click += (s, e) => AlertClick?.Invoke(this, new AlertClickEventArgs(caption, text, hotTrackedText));
+            f.Controls.Add(l);
+            var a = Screen.PrimaryScreen.WorkingArea;
+            bool right = FormLocation == AlertFormLocation.TopRight || FormLocation == AlertFormLocation.BottomRight;
+            bool bottom = FormLocation == AlertFormLocation.BottomLeft || FormLocation == AlertFormLocation.BottomRight;
+            f.Location = new Point(right ? a.Right - f.Width : a.Left, bottom ? a.Bottom - f.Height : a.Top);
+            var t = new Timer { Interval = Math.Max(AutoFormDelay, 1) };
+            t.Tick += (s, e) => { t.Dispose(); f.Close(); };
+            f.FormClosed += (s, e) => t.Dispose();
+            f.Show(owner);
+            t.Start();
+        }
+    }
+}
+
+namespace DevExpress.Office.DigitalSignatures
+{
+    public enum HashAlgorithmType { SHA1, SHA256, SHA384, SHA512 }
 }
