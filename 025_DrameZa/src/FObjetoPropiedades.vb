@@ -1,7 +1,7 @@
 Imports SW.Form.__Eventos
 Imports SW.Form.Posicion
 Imports SL.__DB.SQL
-Imports TallaVik.Extensiones
+Imports StrExtensiones.Extensiones
 Imports st = SW.Util
 
 ''' <summary>
@@ -39,7 +39,7 @@ Public Class FObjetoPropiedades
   End Sub
   Private Sub FObjetoPropiedades_Load(sender As Object, e As EventArgs) Handles MyBase.Load
     Try
-      ColocarEventosSeleccionarF12(TEstilo)
+      SW.Form.__Eventos.ColocarEventosSeleccionarF12(TEstilo)
 
       CoFormato.Items.Add("#,###,###,##0.00")
       CoFormato.Items.Add("#,###,###,##0.00##")
