@@ -75,9 +75,7 @@ Partial Public Class __MailManager
         End If
         Using m As New MailMessage(SL.__DB.__A_Texto(s("SMTP_Email")), para, asunto, cuerpo.ToString)
             m.IsBodyHtml = True
-            Using c As New SmtpClient()
-                c.Host = SL.__DB.__A_Texto(s("SMTP_Servidor"))
-                If SL.__DB.__A_Integer(s("SMTP_Puerto")) > 0 Then c.Port = SL.__DB.__A_Integer(s("SMTP_Puerto"))
+            Using c As SmtpClient = SL.ClienteSmtp.NuevoClienteSmtp(SL.__DB.__A_Texto(s("SMTP_Servidor")), SL.__DB.__A_Integer(s("SMTP_Puerto")))
                 c.EnableSsl = SL.__DB.__A_Boolean(s("SMTP_SSL"))
                 If SL.__DB.__A_Boolean(s("SMTP_AutenticacionRed")) Then
                     c.UseDefaultCredentials = True

@@ -3,13 +3,15 @@ Imports System.Net.Mail
 Namespace SL
     ''' <summary>
     ''' An SMTP client with the program's mailSettings (.config) applied: Mono's SmtpClient reads no
-    ''' delivery method from the .config, so a pickup directory set there is applied here.
+    ''' delivery method from the .config, so a pickup directory set there is applied here, as .NET
+    ''' does, whatever server the caller names.
     ''' </summary>
     Public Module ClienteSmtp
-        Public Function NuevoClienteSmtp(Optional servidor As String = "") As SmtpClient
+        Public Function NuevoClienteSmtp(Optional servidor As String = "", Optional puerto As Integer = 0) As SmtpClient
             Dim c As SmtpClient = If(String.IsNullOrWhiteSpace(servidor), New SmtpClient, New SmtpClient(servidor.Trim))
+            If puerto > 0 Then c.Port = puerto
             Dim cfg = TryCast(Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), Net.Configuration.SmtpSection)
-            If cfg IsNot Nothing AndAlso String.IsNullOrWhiteSpace(servidor) AndAlso cfg.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then
+            If cfg IsNot Nothing AndAlso cfg.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then
                 c.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory
                 c.PickupDirectoryLocation = cfg.SpecifiedPickupDirectory.PickupDirectoryLocation
                 IO.Directory.CreateDirectory(c.PickupDirectoryLocation)
