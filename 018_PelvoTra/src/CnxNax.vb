@@ -113,7 +113,9 @@ Public Class CnxNax
         End Try
     End Function
 
+    ''' <summary>A new record needs its fields: with none given nothing is created ("").</summary>
     Private Function Nuevo_s(nombre As String, clave As String, campos() As String, valores() As String) As String
+        If campos Is Nothing OrElse campos.All(Function(c) String.IsNullOrEmpty(c)) Then Return ""
         Dim m As Maestro = MaestroIniciar(nombre)
         m.Nuevo()
         Nuevo_s = Grabar(m, clave, campos, valores, True)
