@@ -5,7 +5,7 @@ Imports a3ERPActiveX
 ''' The link with A3ERP: its COM objects (a3ERPActiveX, made by CreateObject from their ProgId)
 ''' post masters and documents; its company database is read through the __DB the caller hands in.
 ''' </summary>
-Public Class CnxNax
+Partial Public Class CnxNax
     Implements IDisposable
 
     Private ReadOnly _version As Integer

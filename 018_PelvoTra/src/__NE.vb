@@ -3,7 +3,7 @@
 ''' database (DbSistema) and the selected company's database (StrDb), and a cache of the
 ''' company's customers and suppliers for the lookups of third parties.
 ''' </summary>
-Public Class __NE
+Partial Public Class __NE
 
     Public ReadOnly CFG_VersionA3 As Integer
     Public ReadOnly CFG_ServidorSql As String
