@@ -272,6 +272,20 @@ namespace SqlServerStandIn
 
         public override int ExecuteNonQuery()
         {
+            // A script runs one statement at a time, each translated after the one before has run,
+            // so a statement sees the tables and column types that the script has just created.
+            var partes = TSql.Statements(_text);
+            if (partes.Count > 1)
+            {
+                var script = _text;
+                int total = -1;
+                try
+                {
+                    foreach (var p in partes) { _text = p; var r = ExecuteNonQuery(); if (r >= 0) total = Math.Max(total, 0) + r; }
+                }
+                finally { _text = script; }
+                return total;
+            }
             if (!Setup(out var ddl)) return -1;
             var n = _inner.ExecuteNonQuery();
             if (ddl) { _conn.SchemaChanged(); return -1; }

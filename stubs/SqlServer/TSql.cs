@@ -65,6 +65,19 @@ namespace SqlServerStandIn
             return new[] { string.Join(";\n", outp), _ddl ? "D" : "", string.Join(";", _attach) };
         }
 
+        /// <summary>The statements of a script, each as its own T-SQL text.</summary>
+        public static List<string> Statements(string sql)
+        {
+            var outp = new List<string>();
+            foreach (var batch in Regex.Split(sql ?? "", @"^\s*GO\s*$", RegexOptions.Multiline | RegexOptions.IgnoreCase))
+                foreach (var st in Split(Tokenize(batch), K.Semi))
+                {
+                    Trim(st);
+                    if (st.Count > 0) outp.Add(Text(st));
+                }
+            return outp;
+        }
+
         // ---------------------------------------------------------------- tokens
         static List<N> Tokenize(string s)
         {
