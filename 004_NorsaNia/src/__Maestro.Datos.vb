@@ -313,6 +313,7 @@ Partial Public Class __Maestro
     Public Overridable Function Borrar_C(CondicionUnica As String) As Boolean
         If Not TienePermiso(Acciones.Borrar) Then Return False
         If String.IsNullOrWhiteSpace(CondicionUnica) Then Throw New Exception("Borrar: condición vacía en " & NombreMaestro)
+        If BorrarCancelado(CondicionUnica) Then Return False
         Dim dr As DataRow = DataRow_C(CondicionUnica, False)
         If Eventos IsNot Nothing AndAlso Eventos.ExistenEventos(TipoEvento, "BorrarAntes") Then Eventos.EjecutarEvento(TipoEvento, "BorrarAntes", dr)
         Dim n As Integer = Database.EjecutarSql("DELETE FROM " & Tabla & " WHERE " & CondicionUnica, False)

@@ -383,7 +383,7 @@ Partial Public Class __Core
                         __CV_Incrementar(campos, valores, "Id", idPartida, -1, Nothing, False)
                         __CV_Incrementar(campos, valores, "Linea", linea, -1, Nothing, False)
                         Dim Resp = _core.dbE.NuevoRegistro("MV_PartidasLin", campos, valores, "", Nothing)
-                        If Resp Is Nothing Then Return False
+                        If Resp = 0 Then Return False
                         Return True
                     End Function
                     Public Function WinPantallaEditar(idPartida As Integer, linea As Integer) As DialogResult

@@ -441,7 +441,7 @@ Partial Public Class __Core
                 ''' </summary>
                 Function ActualizarPrecio(idPrecio As Integer, precioEur As Decimal, Optional sFechaSQL As String = "GETDATE()") As Boolean
                     Dim newid As Integer
-                    Dim nid = Clonar(idPrecio)
+                    Dim nid = Clonar(DataRow(idPrecio, False), "")
                     ' If the clone cannot be created, nothing is updated.
                     If nid Is Nothing Then Return False
                     newid = nid 'pasarlo a integer

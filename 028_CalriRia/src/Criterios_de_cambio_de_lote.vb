@@ -109,7 +109,7 @@ Partial Public Class __Produccion
         End Function
         Public Function DimeCriterioCambioLote(codArticulo As String) As Integer
             Dim nRe As Integer
-            If codArticulo <> "" Then nRe = _core.Empresa.Articulos.ValorCampo(codArticulo, "CYE_CriterioCambioLote").ToString.A_Integer_O
+            If codArticulo <> "" Then nRe = _core.Empresa.Articulos.ValorCampo(codArticulo, "CYE_CriterioCambioLote").ToString.A_Integer
 
 
             If nRe = 0 Then

@@ -57,7 +57,7 @@ Partial Public Class FAlbVEditar
                                                  TCentro.Text,
                                                  PrFECHA_0,
                                                  PrFECHA_1, LTipoTercero.Text,
-                                                  CoDivisa.Text, "", PrHORA_REPARTO,
+                                                  SW.Form.Control.Combo.CodigoSeleccionado(CoDivisa), "", PrHORA_REPARTO,
                                                  ChMarca.Checked, TObservacion.Text, PrTIPO, "", "", False, TRefTercero.Text, 0, "", False, "", "", "", "", "", "", "", "", "", "", False, "", TAduana.Text, TPack.Text, CoTipoMarca.Text, TTerceroInterno.Text, StrSerie, "", False, "", False)
 
                 If _CodigoPedido <> "" Then
@@ -136,7 +136,7 @@ Partial Public Class FAlbVEditar
             End Try
 
 
-            Dim PbDivisa As String = CoDivisa.Text
+            Dim PbDivisa As String = SW.Form.Control.Combo.CodigoSeleccionado(CoDivisa)
             PbDivisa = PbDivisa.VCad("").Trim
             ' An empty currency leaves the stored DIVISA unchanged.
             If PbDivisa <> "" Then SqlUpdate &= ",DIVISA=" & _core.dbE.SQL.PonComillas(PbDivisa)

@@ -123,7 +123,7 @@ Partial Public Class FAlbVEditar
                 Estado = TextoCelda(_ColEstado, fila)
                 Dim sTipoFecha As String
                 sTipoFecha = _core.Empresa.Tarifas.DimeFechaCalculo(False, TFecha_1.Text, TFecha_0.Text)
-                PrecioTarifa = _core.Empresa.Tarifas.DimePrecio(False, CodTarifa, CodArti, Ud, Kg, CoDivisa.Text, sTipoFecha, False, Estado, "", False, Nothing, 0)
+                PrecioTarifa = _core.Empresa.Tarifas.DimePrecio(False, CodTarifa, CodArti, Ud, Kg, SW.Form.Control.Combo.CodigoSeleccionado(CoDivisa), sTipoFecha, False, Estado, "", False, Nothing, 0)
                 ' A zero tariff price keeps the price already in the cell, which for a newly
                 ' placed article is the 0 set in ColocaArticulo.
                 If PrecioTarifa <> 0 Then

@@ -12,7 +12,7 @@ Partial Public Class FrmOpLector
         Try
             _Eventos = New SW.Form.__Eventos
             _Eventos.Enter_SelectAll(Me)
-            _Eventos.KeyPress_CorrigeComa(Me, False)
+            SW.Form.__Eventos.__KeyPress_CorrigeComa(Me, False)
 
             LFila.Text = ""
             LPosicion.Text = ""

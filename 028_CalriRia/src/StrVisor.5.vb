@@ -35,7 +35,7 @@ Partial Public Class StrVisor
             MostrarBrutoTeorico()
 
 
-            DorraLor.ClXtraEditors.ComboBoxEdit.ComboRellenar(CoNPalets, {"0", "1", "2"}, , "1")
+            DorraLor.ClXtraEditors.ComboBoxEdit.ComboRellenar(CoNPalets, {"0", "1", "2"}, False, "1")
 
             ' Holds 50 entries: index 0 is blank and indexes 1 to 49 hold "0" to "48". Boxes and
             ' pieces start blank, while pallets start at "1".
@@ -44,8 +44,8 @@ Partial Public Class StrVisor
             For t = 1 To 49
                 lista(t) = Format(t - 1)
             Next
-            DorraLor.ClXtraEditors.ComboBoxEdit.ComboRellenar(CoNCajas, lista, , "")
-            DorraLor.ClXtraEditors.ComboBoxEdit.ComboRellenar(CoNPiezas, lista, , "")
+            DorraLor.ClXtraEditors.ComboBoxEdit.ComboRellenar(CoNCajas, lista, False, "")
+            DorraLor.ClXtraEditors.ComboBoxEdit.ComboRellenar(CoNPiezas, lista, False, "")
 
             Return True
         Catch ex As Exception

@@ -232,7 +232,7 @@ Public Class XF_Lienzo
             ' Centering needs a _dib from an earlier draw. Otherwise this only draws, and the next
             ' call centers.
             If _dib IsNot Nothing AndAlso _dib.vista IsNot Nothing Then
-                _vista.Centrar(screen, Rect_W2D, False, 3, False, False)
+                _vista.Centrar(Rectangle.Round(screen), Rect_W2D, False, 3, False, False)
             End If
             Me.Dibujar()
             Return True
@@ -262,12 +262,12 @@ Public Class XF_Lienzo
     End Sub
 
     Private Sub BZoomMas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BZoomMas.Click
-        _vista.ZoomMas(screen, 10)
+        _vista.ZoomMas(Rectangle.Round(screen), 10)
         Me.Dibujar()
     End Sub
 
     Private Sub BZoomMenos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BZoomMenos.Click
-        _vista.ZoomMenos(screen, 10)
+        _vista.ZoomMenos(Rectangle.Round(screen), 10)
         Me.Dibujar()
     End Sub
 #End Region

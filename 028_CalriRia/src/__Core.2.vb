@@ -655,7 +655,7 @@ Partial Public Class __Core
         Function valorCampo_int(campo As String, tabla As String, condicion As String, Optional orden As String = "") As Integer
             Dim tr As DataRow = Datarow(campo, tabla, condicion, orden)
             If tr Is Nothing Then Return 0
-            Return tr.Item(0).ToString.A_Integer_O
+            Return tr.Item(0).ToString.A_Integer
         End Function
 
         ''' <summary>

@@ -151,7 +151,7 @@ Partial Public Class __Core
                         If Linea > 0 Then Sql &= " AND LINEA=" & Linea
                         If Tipo <> "" Then Sql &= " AND TIPO=" & Tipo.SQL_EntreComillas("'")
                         Sql &= " ORDER BY INCIDENCIA"
-                        Return DorraLor.XtraGridManager.MostrarGrid_Listado("Lista de incidencias", Sql, , _DB, , "ListaIncidencias", Tipo)
+                        Return DorraLor.XtraGridManager.MostrarGrid_Listado("Lista de incidencias", Sql, "", _DB, , "ListaIncidencias", Tipo)
                     Catch ex As Exception
                         SW.Util.MostrarError(ex)
                         Return False

@@ -313,7 +313,7 @@ Partial Public Class __Core
 
                     Dim dr As DataRow
 
-                    dr = Me.Registro_C(condicion, False, "*", False, False, False)
+                    dr = Me.Registro_C(condicion, False, "*")
 
                     If dr IsNot Nothing Then
                         Dim Destino As String = A_Texto(dr("Destino"))
@@ -396,7 +396,7 @@ Partial Public Class __Core
 
                 Public Overloads Function DimeEstado(codigo As String) As Estados
 
-                    Dim estado As String = Me.ValorCampo(codigo)
+                    Dim estado As String = Me.ValorCampo_s(codigo, "Estado")
 
                     Return DimeEstadoDadoNombre(estado)
 

@@ -64,7 +64,7 @@ Partial Public Class __Core
                     ' A parent of '*' matches any parent. The child may be stored in either slot.
                     Dim Cnd As String = "(ArticuloPadre=" & Me._DB.SQL.PonComillas(CodPadre) & " OR ArticuloPadre='*')"
                     Cnd = Cnd & " AND (ArticuloHijo1=" & Me._DB.SQL.PonComillas(CodHijo) & " OR ArticuloHijo2=" & Me._DB.SQL.PonComillas(CodHijo) & ")"
-                    Dim rw As DataRow = Me._core.Empresa.Cuarteos.Registro_C(Cnd, False, "ArticuloHijo1,ArticuloHijo2,ArticuloMediaCanal,ArticuloPadre", False, False, False)
+                    Dim rw As DataRow = Me._core.Empresa.Cuarteos.Registro_C(Cnd, False, "ArticuloHijo1,ArticuloHijo2,ArticuloMediaCanal,ArticuloPadre")
                     If Not (rw Is Nothing) Then
                         Dim primero As String = rw(0).ToString
                         Dim segundo As String = rw(1).ToString

@@ -422,7 +422,7 @@ Partial Public Class __Core
             Public Function DimeNumeroCajas(sscc As String) As Integer
                 Dim sql As String = "SELECT SUM(NumCajas) FROM " & TablaElementos
                 sql &= " WHERE COD_PALET=" & sscc.SQL_EntreComillas("'")
-                Return CType(_core.dbE, SL.__DB).DimeValorCampo(sql).A_Integer_O
+                Return CType(_core.dbE, SL.__DB).DimeValorCampo(sql).A_Integer
             End Function
 
             Public Function EstaBloqueado(dbIds As SW.__DB, sscc As String, Optional comprLoteSTR As Boolean = True, Optional comprLoteSGI As Boolean = False, Optional tipo As TipoAgrupaciones = TipoAgrupaciones.SinDefinir,
