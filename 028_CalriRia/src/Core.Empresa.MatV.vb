@@ -569,7 +569,7 @@ Partial Public Class __Core
                             If tercero = "" Then
                                 v = 0
                             Else
-                                v = _core.Empresa.Terceros.ValorCampo(tercero, c).A_Decimal_O
+                                v = A_Decimal_O(_core.Empresa.Terceros.ValorCampo(tercero, c))
                             End If
                             formula = formula.Replace("#[Tercero:" & c & "]", _DB.SQL.A_Numero(v))
                         Else
@@ -585,7 +585,7 @@ Partial Public Class __Core
                             If ganadero = "" Then
                                 v = 0
                             Else
-                                v = _core.Empresa.Terceros.ValorCampo(ganadero, c).A_Decimal_O
+                                v = A_Decimal_O(_core.Empresa.Terceros.ValorCampo(ganadero, c))
                             End If
                             formula = formula.Replace("#[Ganadero:" & c & "]", _DB.SQL.A_Numero(v))
                         Else

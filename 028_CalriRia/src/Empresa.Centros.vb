@@ -555,7 +555,7 @@ Partial Public Class __Core
       End Sub
 
       Public Function EsCompra(idContrato As Integer) As Boolean
-        Return ValorCampo(idContrato, "EsCompra").A_Boolean_O
+        Return A_Boolean_O(ValorCampo(idContrato, "EsCompra"))
       End Function
 
       ''' <summary>

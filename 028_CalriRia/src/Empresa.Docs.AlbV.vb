@@ -529,10 +529,10 @@ Partial Public Class __Core
                                     Dim Cols As Integer = F.dtLineas.Columns.Count
 
                                     For Each R As DataRow In F.dtLineas.Rows
-                                        Dim SIGES_NMLINEA As Integer = R(0).A_Integer_O
+                                        Dim SIGES_NMLINEA As Integer = A_Integer_O(R(0))
                                         Dim CodArticulo As String = R(1).ToString
-                                        Dim Uds As Double = R(Cols - 2).A_Double_O
-                                        Dim Kgs As Double = R(Cols - 1).A_Double_O
+                                        Dim Uds As Double = A_Double_O(R(Cols - 2))
+                                        Dim Kgs As Double = A_Double_O(R(Cols - 1))
                                         If Uds < 0 Then Uds = 0
                                         If Kgs < 0 Then Kgs = 0
                                         ' The clone C gets the pending quantities typed in the

@@ -136,7 +136,7 @@ Partial Public Class FAlbVEditar
             End Try
 
 
-            Dim PbDivisa As String = SW.Form.Control.Combo.CodigoSeleccionado(CoDivisa)
+            Dim PbDivisa As String = CoDivisa.Text
             PbDivisa = PbDivisa.VCad("").Trim
             ' An empty currency leaves the stored DIVISA unchanged.
             If PbDivisa <> "" Then SqlUpdate &= ",DIVISA=" & _core.dbE.SQL.PonComillas(PbDivisa)
@@ -354,10 +354,10 @@ Partial Public Class FAlbVEditar
                     End If
                     Dim PiNumLineas As Integer = _DsLineas.Tables(0).Rows.Count
                     For PiLineaNueva As Integer = 0 To PiNumLineas - 1
-                        Dim PiLinea As Integer = _DsLineas.Tables(0).Rows(PiLineaNueva)("Línea").A_Integer_O
+                        Dim PiLinea As Integer = A_Integer_O(_DsLineas.Tables(0).Rows(PiLineaNueva)("Línea"))
                         Dim CodArticulo As String = _DsLineas.Tables(0).Rows(PiLineaNueva)("Código").ToString
-                        Dim Uds_Albaran As Double = _DsLineas.Tables(0).Rows(PiLineaNueva)("Ud_Albarán").A_Double_O
-                        Dim Kg_Albaran As Double = _DsLineas.Tables(0).Rows(PiLineaNueva)("kg_Albarán").A_Double_O
+                        Dim Uds_Albaran As Double = A_Double_O(_DsLineas.Tables(0).Rows(PiLineaNueva)("Ud_Albarán"))
+                        Dim Kg_Albaran As Double = A_Double_O(_DsLineas.Tables(0).Rows(PiLineaNueva)("kg_Albarán"))
                         Dim Enc As Boolean = False
                         For PiLineaIni As Integer = 0 To _lineas.GetUpperBound(0)
                             If _lineas(PiLineaIni).Linea = PiLinea Then

@@ -396,7 +396,7 @@ Partial Public Class FAlbVEditar
         Try
             ' Column 1 holds the stored line number. When it is 0, the user must type one, and an
             ' empty or non-numeric answer cancels the delete.
-            Dim Linea As Integer = e.Row.Cells(1).Value.A_Integer_O
+            Dim Linea As Integer = A_Integer_O(e.Row.Cells(1).Value)
             If Linea = 0 Then
                 Dim texto As String
                 texto = InputBox("Nº de línea a borrar:")

@@ -65,8 +65,8 @@ Public Class XF_DocCerrar
                         ' The last two columns of the query are read as the pending quantities, so
                         ' their position in the SELECT matters. A row counts as pending when
                         ' either value is above zero.
-                        Dim ent As Double = dr.Item(nCols - 2).A_Double_O
-                        Dim extra As Double = dr.Item(nCols - 1).A_Double_O
+                        Dim ent As Double = A_Double_O(dr.Item(nCols - 2))
+                        Dim extra As Double = A_Double_O(dr.Item(nCols - 1))
                         If ent > 0 OrElse extra > 0 Then
                             hayPendientes = True
                             Exit For

@@ -46,7 +46,7 @@ Partial Friend Class XF_FormulasPreparar
             ' A quantity of zero means using the quantity the formula is defined for, which gives
             ' a coefficient of 1.
             If _CantidadPreparar = 0 Then
-                _CantidadPreparar = _Formulas.ValorCampo(_codigoFormula, "Cantidad").A_Double_O
+                _CantidadPreparar = A_Double_O(_Formulas.ValorCampo(_codigoFormula, "Cantidad"))
             End If
             TCantidadPreparar.Text = Format(_CantidadPreparar, "")
 
@@ -295,7 +295,7 @@ Partial Friend Class XF_FormulasPreparar
     Private Function Rellenar() As Boolean
         Try
             Dim cantidad As Double = TCantidadPreparar.Text.A_Double
-            Dim cantidadMod As Double = _Formulas.ValorCampo(LFormulaCodigo.Text, "Cantidad").A_Double_O
+            Dim cantidadMod As Double = A_Double_O(_Formulas.ValorCampo(LFormulaCodigo.Text, "Cantidad"))
             Dim coeficiente As Double
             ' This avoids dividing by zero. The lines are then shown unscaled.
             If cantidadMod = 0 Then

@@ -85,8 +85,8 @@ Partial Friend Class XF_FormulasPreparar
 
                     ' The stock row must supply Id, Neto and Unidades columns.
                     Dim idFifo = drActual("Id").ToString
-                    Dim NetoIniFifo As Double = drActual("Neto").A_Double_O
-                    Dim udsIniFifo As Double = drActual("Unidades").A_Double_O
+                    Dim NetoIniFifo As Double = A_Double_O(drActual("Neto"))
+                    Dim udsIniFifo As Double = A_Double_O(drActual("Unidades"))
                     If RegistrarMP(idFifo, NetoIniFifo, udsIniFifo) Then
                         ' Both lists are refreshed so the consumed stock drops out of the
                         ' oldest-first list.

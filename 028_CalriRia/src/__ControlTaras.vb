@@ -114,9 +114,9 @@ Public Class __ControlTaras
             Dim tipo = _BTipo.Text
             Dim tara As Double
             If _esPalet Then
-                tara = _core.Empresa.ProduccionTiposPalet.ValorCampo(tipo, "Tara").A_Double_O
+                tara = A_Double_O(_core.Empresa.ProduccionTiposPalet.ValorCampo(tipo, "Tara"))
             Else
-                tara = _core.Empresa.ProduccionTiposCaja.ValorCampo(tipo, "Tara").A_Double_O
+                tara = A_Double_O(_core.Empresa.ProduccionTiposCaja.ValorCampo(tipo, "Tara"))
             End If
             _TTara.Text = Format(tara, _core.FormatoPeso)
             If _TTara.Text.A_Decimal <> 0 Then

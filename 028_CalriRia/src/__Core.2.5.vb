@@ -32,7 +32,7 @@ Partial Public Class __Core
                 Public Function DimeDestinoPlcDefecto(codPunto As String) As Integer
                     Dim res As Object = ValorCampo(codPunto, "DestinoPlcDefecto")
                     If res Is Nothing Then Return 0
-                    Return res.A_Integer_O
+                    Return A_Integer_O(res)
                 End Function
 
                 Public Overloads Overrides Function WinPantallaMaestro(Optional ByVal FormPadre As System.Windows.Forms.Form = Nothing, Optional Filtro As String = "") As System.Windows.Forms.Form
@@ -90,7 +90,7 @@ Partial Public Class __Core
                         Dim cod As String = codPunto + "," + destinoFinal
                         Dim res As Object = ValorCampo(cod, "DestinoPlc")
                         If res Is Nothing Then Return 0
-                        Return res.A_Integer_O
+                        Return A_Integer_O(res)
                     End Function
                 End Class
             End Class

@@ -341,12 +341,12 @@ Partial Public Class __Core
                         Dim factor As Decimal = 0
                         ' Buscar conversión directa y en sentido rectro
                         For Each dr As DataRow In dt.Rows
-                            factor = dr.Item("Factor").A_Decimal_O
+                            factor = A_Decimal_O(dr.Item("Factor"))
                             ' conversión directa
-                            If dr.Item("UdIni").A_Texto_O("") = UdmFrom And dr.Item("UdFin").A_Texto_O("") = UdmTo Then
+                            If A_Texto_O(dr.Item("UdIni"), "") = UdmFrom And A_Texto_O(dr.Item("UdFin"), "") = UdmTo Then
                                 QtyTo = QtyFrom * factor
                                 Return True
-                            ElseIf dr.Item("UdIni").A_Texto_O("") = UdmTo And dr.Item("UdFin").A_Texto_O("") = UdmFrom Then
+                            ElseIf A_Texto_O(dr.Item("UdIni"), "") = UdmTo And A_Texto_O(dr.Item("UdFin"), "") = UdmFrom Then
                                 ' a la inversa
                                 If factor <> 0 Then
                                     QtyTo = QtyFrom / factor
@@ -356,9 +356,9 @@ Partial Public Class __Core
                         Next dr
                         ' Si no las ha encontarado buscar conversiones que interfieran
                         For Each dr As DataRow In dt.Rows
-                            factor = dr.Item("Factor").A_Decimal_O
-                            If dr.Item("UdIni").A_Texto_O("") = UdmFrom Then
-                                Dim UdmFrom_Cambio As String = dr.Item("UdFin").A_Texto_O("")
+                            factor = A_Decimal_O(dr.Item("Factor"))
+                            If A_Texto_O(dr.Item("UdIni"), "") = UdmFrom Then
+                                Dim UdmFrom_Cambio As String = A_Texto_O(dr.Item("UdFin"), "")
                                 Dim QtyFrom_Cambio As Decimal = QtyFrom * factor
                                 Dim qty As Decimal
                                 ' The same dt is passed down so the recursion never re-reads the

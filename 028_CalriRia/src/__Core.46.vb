@@ -228,7 +228,7 @@ Partial Public Class __Core
                 If dr Is Nothing Then
                     version = versionC + 1
                 Else
-                    version = CObj(dr(0)).A_Integer_O + 1
+                    version = A_Integer_O(CObj(dr(0))) + 1
                 End If
                 ' codigoNuevo is ByRef, so the caller receives the generated code even when
                 ' cloning fails.
@@ -266,7 +266,7 @@ Partial Public Class __Core
                 Dim nErrores As Integer = 0
                 Dim DT As System.Data.DataTable = _Lineas.DataTable("*", cWL, "{CampoCodigo}")
                 For Each DR As DataRow In DT.Rows
-                    Dim Linea As Integer = CObj(DR("Linea")).A_Integer_O
+                    Dim Linea As Integer = A_Integer_O(CObj(DR("Linea")))
                     Dim codigoLinea As String = codigo & "," & Linea.ToString
                     Dim codigoNuevoLinea As String = codigoNuevo & "," & Linea.ToString
                     If _Lineas.Clonar(codigoLinea, codigoNuevoLinea) Is Nothing Then

@@ -104,9 +104,9 @@ Partial Public Class __Core
                         ' non-empty ENV_PALET_COD becomes the pallet type.
                         For Each dtRow As DataRow In dt.Rows
 
-                            numCajasPale += dtRow("NumCajas").A_Integer_O
+                            numCajasPale += A_Integer_O(dtRow("NumCajas"))
 
-                            Dim tara As Decimal = dtRow("TaraPalets").A_Decimal_O
+                            Dim tara As Decimal = A_Decimal_O(dtRow("TaraPalets"))
                             taraTotalPale += tara
                             Dim ssc_palet_cod As String = dtRow("ENV_PALET_COD").ToString
                             If ssc_palet_cod <> "" Then tipoPale = ssc_palet_cod
@@ -114,7 +114,7 @@ Partial Public Class __Core
                                 unidadesPorPale += 1
                             End If
 
-                            Dim _idTorresEnPalet As Integer = dtRow("PaletTorresId").A_Integer_O
+                            Dim _idTorresEnPalet As Integer = A_Integer_O(dtRow("PaletTorresId"))
                             If _idTorresEnPalet <> 0 Then
                                 ' Tower boxes are looked up only when the tower id differs from
                                 ' the previous one, so consecutive rows with the same id share one
@@ -152,13 +152,13 @@ Partial Public Class __Core
                             Dim loteNum As Long
                             ' A non-numeric lot leaves loteNum at 0.
                             If IsNumeric(lote) Then loteNum = CLng(lote)
-                            Dim pesoBruto As Decimal = dtRow("PesoBruto").A_Decimal_O
+                            Dim pesoBruto As Decimal = A_Decimal_O(dtRow("PesoBruto"))
                             pesoBrutoSGI += CDbl(pesoBruto)
-                            Dim taraCajas As Decimal = dtRow("TaraCajas").A_Decimal_O
-                            Dim taraPalets As Decimal = dtRow("TaraPalets").A_Decimal_O
-                            Dim taraBarquetas As Decimal = dtRow("TaraBarquetas").A_Decimal_O
-                            Dim numCajas As Integer = dtRow("NumCajas").A_Integer_O
-                            Dim numBarquetas As Integer = dtRow("NumBarquetas").A_Integer_O
+                            Dim taraCajas As Decimal = A_Decimal_O(dtRow("TaraCajas"))
+                            Dim taraPalets As Decimal = A_Decimal_O(dtRow("TaraPalets"))
+                            Dim taraBarquetas As Decimal = A_Decimal_O(dtRow("TaraBarquetas"))
+                            Dim numCajas As Integer = A_Integer_O(dtRow("NumCajas"))
+                            Dim numBarquetas As Integer = A_Integer_O(dtRow("NumBarquetas"))
 
                             Dim pais_orrigen As String = ""
                             Dim pais_crianza As String = ""
@@ -217,7 +217,7 @@ Partial Public Class __Core
 
                             Dim fechaCaducidad As Date = dtRow("FechaCaducidad")
 
-                            Dim bloqueado As Boolean = dtRow("Bloqueado").A_Boolean_O
+                            Dim bloqueado As Boolean = A_Boolean_O(dtRow("Bloqueado"))
 
                             ' The default is set on the first row only, so all later rows reuse
                             ' it.

@@ -589,7 +589,7 @@ Partial Public Class __Core
 
                             Dim Familia = dr(2).ToString
 
-                            tipoPrecio = dr(3).A_Integer_O
+                            tipoPrecio = A_Integer_O(dr(3))
                             ' Price type 0 always uses KG. Otherwise it uses the production unit,
                             ' or the invoicing unit when that is NULL.
                             If tipoPrecio = 0 Then
@@ -613,11 +613,11 @@ Partial Public Class __Core
 
                             End If
 
-                            diasCadF = dr(6).A_Integer_O
+                            diasCadF = A_Integer_O(dr(6))
 
-                            diasPref = dr(7).A_Integer_O
+                            diasPref = A_Integer_O(dr(7))
 
-                            mesesCadC = dr(8).A_Integer_O
+                            mesesCadC = A_Integer_O(dr(8))
 
 
                             ' Zero or missing values fall back to the configuration defaults.

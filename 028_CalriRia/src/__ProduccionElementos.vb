@@ -103,9 +103,9 @@ Partial Public Class __Core
                 bruto = 0 : tara = 0
                 If dr Is Nothing Then Return 0
 
-                bruto = dr.Item("PESO_BRUTO").A_Double_O
-                tara = dr.Item("TARA").A_Double_O
-                uds = dr.Item("NUM_BULTOS").A_Double_O
+                bruto = A_Double_O(dr.Item("PESO_BRUTO"))
+                tara = A_Double_O(dr.Item("TARA"))
+                uds = A_Double_O(dr.Item("NUM_BULTOS"))
                 Return bruto - tara
             End Function
 
