@@ -7,6 +7,7 @@ Partial Public Class FMain
     Private _Conectado As Boolean
     Private _DB As SW.__DB
     Private _CadenaCnx As String
+    Private _A3 As CnxNax
 
     ''' <summary>
     ''' End stops the whole process at once, so no other form or cleanup code runs after this close
