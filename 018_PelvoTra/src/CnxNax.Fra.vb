@@ -8,9 +8,10 @@ Partial Public Class CnxNax
 
     ''' <summary>
     ''' Starts an invoice (a purchase one with esCompra) for the customer or supplier, with the
-    ''' header fields given (an empty name is skipped). esContable as in docNuevaCabecera;
-    ''' iniciarEnlace starts the link when it is not; mostrarError shows A3's refusal. Nothing when
-    ''' there is no link or A3 refuses the header.
+    ''' header fields given (an empty name is skipped). esContable: an accounting-only company, as
+    ''' in docNuevaCabecera (the stand-in has one kind of invoice); iniciarEnlace starts the link
+    ''' when it is not; mostrarError shows A3's refusal. Nothing when there is no link or A3
+    ''' refuses the header.
     ''' </summary>
     Public Function FraNuevaCabecera(esCompra As Boolean, fecha As Date, codTercero As String, referencia As String,
                                      campos() As String, valores() As String, esContable As Boolean, iniciarEnlace As Boolean,
