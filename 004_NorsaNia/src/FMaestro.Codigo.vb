@@ -705,6 +705,7 @@ Partial Public Class FMaestro
                 Next
             End If
             SW.Util.DarMensaje(_maestro.Grupos.AsignarGrupo(tipo, grupo, codigos) & " registros asignados a " & tipo & "/" & grupo)
+            If _StrGridGrupos IsNot Nothing AndAlso tipo = _tipoGrupo Then _StrGridGrupos.RellenaLista(_maestro.Grupos.DtGrupos(_tipoGrupo))
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
         End Try

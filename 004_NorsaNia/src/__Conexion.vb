@@ -307,6 +307,7 @@ Public Class __Conexion
         If Not __EstructuraFramework.Comprobar(p, listaLog) Then ok = False
         If Not WorkflowManager.__ComprobarEstructura(p, listaLog) Then ok = False
         If Not __MailManager.__ComprobarEstructura(p, listaLog) Then ok = False
+        If Not DorraLor.__Vinculos.ComprobarEstructura(p) Then ok = False
         If Log IsNot Nothing AndAlso Not Log.ComprobarEstructura() Then ok = False
         Return ok
     End Function
