@@ -4,7 +4,7 @@ Imports DevExpress.XtraTreeList
 Imports DevExpress.XtraTreeList.Nodes
 Imports DevExpress.XtraEditors.ButtonEdit
 Imports System.Reflection
-Imports StrTextExtractor.__Extractor
+Imports StrTextExtractor.__TextExtractor
 
 Module ModSubs
 

@@ -690,7 +690,7 @@ Partial Public Class __Auth
             Dim CodigoBusqueda As String = "PermisosRama"
             Dim Filtro As String = ""
             If Not DBS Is Nothing Then
-                XtraGridManager.MostrarGrid_Listado(Titulo, sql, Filtro, DBS, , , CodigoBusqueda, , CType(_strAccordionControl.Parent, Form))
+                XtraGridManager.MostrarGrid_Listado(Titulo, sql, Filtro, DBS, , , CodigoBusqueda, , CType(_strAccordionControl.Parent, System.Windows.Forms.Form))
             Else
                 Util.DarMensaje("Conexión BBDD no inicializada")
             End If
@@ -718,7 +718,7 @@ Partial Public Class __Auth
             Dim CodigoBusqueda As String = "AuditoriaRama"
             Dim FiltroLibre As String = ""
             If Not DBS Is Nothing Then
-                XtraGridManager.MostrarGrid_Listado(Titulo, sql, FiltroLibre, DBS, , , CodigoBusqueda, , CType(_strAccordionControl.Parent, Form))
+                XtraGridManager.MostrarGrid_Listado(Titulo, sql, FiltroLibre, DBS, , , CodigoBusqueda, , CType(_strAccordionControl.Parent, System.Windows.Forms.Form))
             Else
                 Util.DarMensaje("Conexión BBDD no inicializada")
             End If

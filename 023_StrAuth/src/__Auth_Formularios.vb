@@ -82,7 +82,7 @@ Partial Public Class __Auth
                     Try
                         If Not ClasePrincipal Is Nothing Then
                             If Not ClasePrincipal.GetType().GetProperty("Text") Is Nothing Then
-                                TryCast(ClasePrincipal, Form).Text = nombre
+                                TryCast(ClasePrincipal, System.Windows.Forms.Form).Text = nombre
                             End If
                         End If
                     Catch ex As Exception
@@ -104,7 +104,7 @@ Partial Public Class __Auth
                         If Not DB Is Nothing Then
                             ' The branch's SQL runs on the principal database, unlike the
                             ' administration listings, which use DBS.
-                            XtraGridManager.MostrarGrid_Listado(nombre, accion, filtro, DB, , , CodigoBusqueda, , CType(_strAccordionControl.Parent, Form))
+                            XtraGridManager.MostrarGrid_Listado(nombre, accion, filtro, DB, , , CodigoBusqueda, , CType(_strAccordionControl.Parent, System.Windows.Forms.Form))
                         Else
                             Util.DarMensaje("Conexión BBDD no inicializada")
                             Return

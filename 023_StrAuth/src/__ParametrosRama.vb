@@ -32,7 +32,7 @@ Public Class __ParametrosRama
 
 #End Region
 
-  Public Overrides Function WinPantallaMaestro(Optional FormPadre As Form = Nothing, Optional Filtro As String = "") As Form
+  Public Overrides Function WinPantallaMaestro(Optional FormPadre As System.Windows.Forms.Form = Nothing, Optional Filtro As String = "") As System.Windows.Forms.Form
     _baseForm = WinForm_Maestro(FormPadre, Filtro, False)
     If _baseForm.FormularioRecienCreado Then
       Dim BBI_ParametrosHijos = New DevExpress.XtraBars.BarButtonItem

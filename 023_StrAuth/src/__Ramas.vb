@@ -33,7 +33,7 @@ Public Class __Ramas
 #End Region
 
 
-  Public Overrides Function WinPantallaMaestro(Optional FormPadre As Form = Nothing, Optional Filtro As String = "") As Form
+  Public Overrides Function WinPantallaMaestro(Optional FormPadre As System.Windows.Forms.Form = Nothing, Optional Filtro As String = "") As System.Windows.Forms.Form
     ' WinForm_Maestro may hand back a form that is already open. The button is added only when
     ' FormularioRecienCreado is set, so reopening that form does not add a second button.
     _baseForm = WinForm_Maestro(FormPadre, Filtro, False)
@@ -159,7 +159,7 @@ Public Class __Ramas
 
   End Function
 
-  Public Sub TratamientoParametros(Id As Integer, Optional Ventana As Form = Nothing)
+  Public Sub TratamientoParametros(Id As Integer, Optional Ventana As System.Windows.Forms.Form = Nothing)
     Try
 
       ' If the branch has no valid form id, or that id is not in Formularios, there are no

@@ -62,7 +62,7 @@ Partial Class frmAdminRamas
         'Bt_Guardar
         '
         Me.Bt_Guardar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Bt_Guardar.ImageOptions.Image = My.Resources.Resources.save_32x32
+        Me.Bt_Guardar.ImageOptions.Image = Global.StrAuth.My.Resources.Resources.save_32x32
         Me.Bt_Guardar.Location = New System.Drawing.Point(889, 5)
         Me.Bt_Guardar.Name = "Bt_Guardar"
         Me.Bt_Guardar.Size = New System.Drawing.Size(118, 42)

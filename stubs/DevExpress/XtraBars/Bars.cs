@@ -399,7 +399,7 @@ namespace DevExpress.XtraBars
         public void AddRange(BarItem[] items) { foreach (var i in items) Add(i); }
         public BarItemLink Insert(int index, BarItem item)
         {
-            var l = item is BarCustomContainerItem ? new BarSubItemLink(item, this) : new BarItemLink(item, this);
+            var l = item is BarCustomContainerItem ? new BarSubItemLink(item, this) : item is BarButtonItem ? new BarButtonItemLink(item, this) : new BarItemLink(item, this);
             links.Insert(index, l);
             if (!item.Links.links.Contains(l)) item.Links.links.Add(l);
             var m = OwnerBar?.Manager ?? OwnerItem?.Manager ?? OwnerPopup?.Manager;
@@ -538,7 +538,7 @@ namespace DevExpress.XtraBars
         public void Remove(BarItem item) => List.Remove(item);
         public bool Contains(BarItem item) => List.Contains(item);
         public BarItem FindById(int id) => List.Cast<BarItem>().FirstOrDefault(i => i.Id == id);
-        IEnumerator<BarItem> IEnumerable<BarItem>.GetEnumerator() => List.Cast<BarItem>().GetEnumerator();
+        IEnumerator<BarItem> IEnumerable<BarItem>.GetEnumerator() => InnerList.Cast<BarItem>().GetEnumerator();
     }
 
     public partial class BarDockControls : CollectionBase

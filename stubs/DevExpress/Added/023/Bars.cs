@@ -1,0 +1,8 @@
+// Stand-in for DevExpress.XtraBars, added for 023 (StrAuth): the link of a button item, as the ribbon groups hand it out.
+namespace DevExpress.XtraBars
+{
+    public partial class BarButtonItemLink : BarItemLink
+    {
+        internal BarButtonItemLink(BarItem item, BarItemLinkCollection owner) : base(item, owner) { }
+    }
+}
