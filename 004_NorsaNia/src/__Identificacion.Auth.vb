@@ -68,6 +68,7 @@ Partial Public Class __Identificacion
         Aplicacion = If(aplicacion_, "")
         Dim dt As DataTable = If(_db Is Nothing, Nothing, __Consulta.Tabla(_db, "SELECT IdAplicacion FROM S_Aplicaciones WHERE Aplicacion=@p0", Aplicacion))
         IdAplicacion = If(dt Is Nothing OrElse dt.Rows.Count = 0, 0, SL.__DB.__A_Integer(dt.Rows(0)(0)))
+        LeerPerfilAplicacion()
         BorrarCache()
         Return True
     End Function

@@ -130,22 +130,22 @@ Public Class __ParametrosRama
         Dim condicion = "IdPadre=" & Id & " AND Orden=" & c_
         Dim a_ = p_.ParameterType.Assembly.Location.Split("\"c, "/"c)
         Dim assembly_ = a_(a_.Length - 1)  'nombre del assembl donde esta la clase
-        If _Auth.ParametrosFormulario.NumeroRegistros(condicion) = 0 Then
+        If _Auth.ParametrosRama.NumeroRegistros(condicion) = 0 Then
           Dim campos_ = {"IdRama", "IdPadre", "Assembly", "Tipo", "Opcional", "Orden"}
           Dim valores = {IdRama, Id, assembly_, p_.ParameterType.FullName, p_.IsOptional, c_}
-          Me._Auth.ParametrosFormulario.Nuevo(campos_, valores)
+          Me._Auth.ParametrosRama.Nuevo(campos_, valores)
         Else
-          Dim idp_ = Me._Auth.ParametrosFormulario.DimeId_C(condicion)
+          Dim idp_ = Me._Auth.ParametrosRama.DimeId_C(condicion)
           Dim campos_ = {"Assembly", "Tipo"}
           Dim valores = {assembly_, p_.ParameterType.FullName}
-          Me._Auth.ParametrosFormulario.Actualizar(idp_, campos_, valores)
+          Me._Auth.ParametrosRama.Actualizar(idp_, campos_, valores)
         End If
       Next
       ' Children past the constructor's parameter count are removed, e.g. going from 3
       ' parameters to 1 drops Orden 2 and 3.
       Dim cond_ = "IdRama=" & IdRama & " AND IdPadre = " & Id &
                    " AND Orden > " & c_
-      Me._Auth.ParametrosFormulario.Borrar_C(cond_)
+      Me._Auth.ParametrosRama.Borrar_C(cond_)
       '-------------
       '-- Ampliar con PArámetrosHijos el hijo que sea una Rama
       '-----------

@@ -32,7 +32,7 @@ Public Class __PerfilesUsuario
         Dim IdPerfilAplicacion As Integer = _baseForm.DB.A_Integer(Me.ValorCampo(_baseForm.DimeIdSeleccionado, "IdPerfilAplicacion"))
         ' The filter is prefixed with the RolesPerfil alias. For example, with 5 it becomes that
         ' alias followed by "IdPerfilAplicacion=5".
-        Dim Filtro As String = _Auth.RolesPerfil.AliasTabla & "IdPerfilAplicacion=" & IdPerfilAplicacion
+        Dim Filtro As String = _Auth.RolesPerfil.AliasTabla(True) & "IdPerfilAplicacion=" & IdPerfilAplicacion
         Call _Auth.RolesPerfil.WinPantallaMaestro(_baseForm.MdiParent, Filtro)
     End Sub
     ''' <summary>
@@ -40,11 +40,11 @@ Public Class __PerfilesUsuario
     ''' String overload below does the same.
     ''' </summary>
     Public Overloads Overrides Function WinPantallaEditar(ByRef Id As Integer, Tabs() As String, CamposTab() As String, Optional Filtro As String = "") As DialogResult
-        Dim Filtro1 As String = Filtro : Filtro1 = Filtro1.Replace(Me.AliasTabla, "")
+        Dim Filtro1 As String = Filtro : Filtro1 = Filtro1.Replace(Me.AliasTabla(True), "")
         Return MyBase.WinPantallaEditar(Id, Tabs, CamposTab, Filtro1)
     End Function
     Public Overloads Overrides Function WinPantallaEditar(ByRef Codigo As String, Tabs() As String, CamposTab() As String, Optional Filtro As String = "") As DialogResult
-        Dim Filtro1 As String = Filtro : Filtro1 = Filtro1.Replace(Me.AliasTabla, "")
+        Dim Filtro1 As String = Filtro : Filtro1 = Filtro1.Replace(Me.AliasTabla(True), "")
         Return MyBase.WinPantallaEditar(Codigo, Tabs, CamposTab, Filtro1)
     End Function
 End Class

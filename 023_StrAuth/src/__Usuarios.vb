@@ -176,7 +176,7 @@ Public Class __Usuarios
 
             ' The filter is the profile table alias followed by the id. For example, alias "PU."
             ' and id 15 give "PU.IdUsuario=15".
-            Dim Filtro As String = _Auth.PerfilesUsuario.AliasTabla & "IdUsuario=" & _baseForm.DimeIdSeleccionado
+            Dim Filtro As String = _Auth.PerfilesUsuario.AliasTabla(True) & "IdUsuario=" & _baseForm.DimeIdSeleccionado
             _Auth.PerfilesUsuario.WinPantallaMaestro(_baseForm.ParentForm, Filtro)
 
         Catch ex As Exception

@@ -76,7 +76,18 @@ CREATE TABLE S_AuditoriaRamas (
     FechaAnulacion datetime,
     Observacion text,
     IdRama int,
-    Fecha datetime
+    Fecha datetime,
+    IdFormulario int,
+    IdArbol int,
+    IdUsuario int,
+    Usuario varchar(20),
+    IdAplicacion int,
+    Aplicacion varchar(50),
+    IdPerfilAplicacion int,
+    Perfil varchar(20),
+    IdEntorno int,
+    Entorno varchar(20),
+    Ruta varchar(500)
 );
 
 CREATE TABLE S_Departamentos (
@@ -171,7 +182,12 @@ CREATE TABLE S_ParametrosRama (
     Observacion text,
     Valor text,
     NoUsar varchar(50),
-    IdRama int
+    IdRama int,
+    Assembly varchar(250),
+    Tipo varchar(250),
+    Opcional varchar(50),
+    Orden int,
+    IdPadre int
 );
 
 CREATE TABLE S_Perfiles (
@@ -319,7 +335,8 @@ CREATE TABLE S_PerfilesUsuario (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
-    IdPerfilAplicacion int
+    IdPerfilAplicacion int,
+    Orden int
 );
 
 CREATE TABLE S_Puestos (

@@ -401,7 +401,8 @@ namespace DevExpress.XtraTreeList.Columns
         readonly TreeList tree;
         internal TreeListColumnCollection(TreeList t) { tree = t; }
         public TreeListColumn this[int index] => (TreeListColumn)List[index];
-        public TreeListColumn this[string fieldName] => List.Cast<TreeListColumn>().FirstOrDefault(c => string.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase));
+        public TreeListColumn this[string fieldName] => List.Cast<TreeListColumn>().FirstOrDefault(c => string.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
+            ?? List.Cast<TreeListColumn>().FirstOrDefault(c => string.IsNullOrEmpty(c.FieldName) && c.Caption == fieldName); // an unbound column by its caption
         public TreeListColumn ColumnByFieldName(string fieldName) => this[fieldName];
         public TreeListColumn ColumnByName(string name) => List.Cast<TreeListColumn>().FirstOrDefault(c => c.Name == name);
         public TreeListColumn Add() { var c = new TreeListColumn(); Add(c); return c; }
