@@ -22,7 +22,8 @@ Module Comunes
     ''' </summary>
     ''' <param name="DB_"></param>
     ''' <param name="obj"></param>
-    Public Function A_SQL(DB_ As __DB, obj As Object) As String
+    <Runtime.CompilerServices.Extension>
+    Public Function A_SQL(DB_ As SW.__DB, obj As Object) As String
         If obj Is Nothing Then Return "NULL"
 
         Select Case obj.GetType.Name

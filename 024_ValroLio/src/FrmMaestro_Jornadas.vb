@@ -1,4 +1,4 @@
-Imports SW.SL_Extensiones
+Imports StrExtensiones
 Imports NorsaNia
 Imports Comunes.TablaBase
 Imports System.ComponentModel

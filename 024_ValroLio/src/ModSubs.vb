@@ -8,7 +8,7 @@ Module ModSubs
         ' Without a signed-in user, the main window is skipped and the program ends.
         If App.Auth IsNot Nothing Then
             If App.Auth.Autenticado Then
-                Dim frm As FrmMain = New FrmMain(App.Auth)
+                Dim frm As FrmMain = New FrmMain(App)
                 frm.ShowDialog()
             End If
         End If

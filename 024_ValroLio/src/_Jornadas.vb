@@ -82,30 +82,6 @@ End Class
 Partial Public Class __Jornadas
 
   ''' <summary>
-  ''' {Empleado} and {Fecha} are replaced as plain text before the query runs, so values must
-  ''' already be quoted by the SQL helpers.
-  ''' </summary>
-  Private Const _sSqlEmpleado As String = "SELECT Empleado
-      ,NombreCompleto
-      ,Mando
-      ,Plaza
-      ,Estructura
-      ,FechaAlta
-      ,FechaCrea
-      ,FechaIngreso
-      ,FechaFinContrato
-      ,FechaBaja
-      ,Fecha
-      ,Calendario
-      ,Desde
-      ,Hasta
-      ,Jornada
-      ,TipoJornada
-  FROM V_RH_CalendarioEmpleados
- WHERE Empleado = {Empleado}
-   AND Fecha = {Fecha}"
-
-  ''' <summary>
   ''' Closes off past planned days in the range that have no activity. Working days become Pendiente
   ''' with a Marcajes error, and rest days become Definitivo. Any exception is logged and gives
   ''' False, and it is shown only when bMostrarError is set.

@@ -227,7 +227,7 @@ Public Class __Fichajes
     ''' Unlike the other settings, this has no fallback. If Config is Nothing or a read fails, the
     ''' exception reaches the caller. Each access builds a new Email.
     ''' </summary>
-    Protected Friend ReadOnly Property EmailMarcajesDI(Optional ByVal Log_ As JalriLix.ILogger = Nothing) As Email
+    Default Protected Friend ReadOnly Property EmailMarcajesDI(ByVal Log_ As JalriLix.ILogger) As Email
         Get
             Dim MiLog As JalriLix.ILogger = Log_
             ' Uses the given logger if one is passed, otherwise this instance's own logger.

@@ -100,7 +100,7 @@ Public Class __Inspecciones
 	Private _Terminales As __Terminales
 	Private _log As ILogger = Nothing
 	Private _Fichajes As __Fichajes
-	Private _FEdicion As FEdicion = Nothing
+	Private _FEdicion As NorsaNia.FEdicion = Nothing
 	Private _FrmMaestro As FrmMaestro_Inspecciones
 	Public ReadOnly Property Terminales() As __Terminales
 		Get
@@ -172,7 +172,7 @@ Public Class __Inspecciones
 			End Try
 		End If
 	End Sub
-	Public Overrides Function WinForm_EdicionRelleno(ff As FEdicion) As Boolean
+	Public Overrides Function WinForm_EdicionRelleno(ff As NorsaNia.FEdicion) As Boolean
 
 		Try
 			_FEdicion = ff

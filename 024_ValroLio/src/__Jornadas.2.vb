@@ -142,7 +142,7 @@ Partial Public Class __Jornadas
         _FEdicion = Nothing
     End Sub
 
-    Public Overrides Function WinForm_EdicionRelleno(ByVal ff As FEdicion) As Boolean
+    Public Overrides Function WinForm_EdicionRelleno(ByVal ff As NorsaNia.FEdicion) As Boolean
         ' Any failure while hooking the form is ignored, and True is always returned, so filling
         ' the edit form never stops here.
         Try

@@ -164,10 +164,10 @@ Partial Public Class __Jornadas
                 If laLista.Contains(laOpcion) Then
                     numPasoActual += 1
                     mensaje = String.Format("({0}/{1}) Importando ACCESOS de Advanced", numPasoActual, numPasos)
-                    If Me.Accesos.ImportarAdv(fDesde, fHasta, True, mensaje, estoyProcesandoMarcajes:=False) = False Then Throw New Exception("Error al importar los ACCESOS de Advanced.")
+                    If Me.Accesos.ImportarAdv(fDesde, fHasta, True, mensaje, ProcesarPendientes:=False) = False Then Throw New Exception("Error al importar los ACCESOS de Advanced.")
                     numPasoActual += 1
                     mensaje = String.Format("({0}/{1}) Importando MARCAJES de Advanced", numPasoActual, numPasos)
-                    If Me.Marcajes.ImportarAdv(fDesde, fHasta, True, mensaje, estoyProcesandoMarcajes:=False) = False Then Throw New Exception("Error al importar los MARCAJES de Advanced.")
+                    If Me.Marcajes.ImportarAdv(fDesde, fHasta, True, mensaje, ProcesarPendientes:=False) = False Then Throw New Exception("Error al importar los MARCAJES de Advanced.")
                 End If
 
                 laOpcion = 1
@@ -229,8 +229,8 @@ Partial Public Class __Jornadas
             'Con Test de Mail.
             If Comunes.PedirOpcionMultipe(opcionesPedir, opcionesElegidas, "(Test de Email) Elija las opciones:") = False Then Exit Sub
             Dim laLista As List(Of Integer) = opcionesElegidas.ToList
-            With Me._Fichajes.Log
-                Dim m As Email = Me._Fichajes.Log
+            With Me._Fichajes(Log)
+                Dim m As Email = Me._Fichajes(Log)
                 m.Subject = String.Format("{0} - (Test de Email) Fechas elegidas: {1} al {2}", nombreSp, Comunes.A_SQL(Me.DB, fDesde), Comunes.A_SQL(Me.DB, fHasta))
                 With m
                     .Body = "Opciones seleccionadas: "

@@ -24,7 +24,7 @@ Partial Public Class __Jornadas
         Dim _CondicionSql As String = CondicionSql
 
         If Not _FrmMaestroJornadas Is Nothing Then
-            Dim CondFiltroJornada As String = _FrmMaestroJornadas.CondicionFiltro
+            Dim CondFiltroJornada As String = _FrmMaestroJornadas.FiltroBusqueda
             If CondFiltroJornada <> "" Then
                 If _CondicionSql <> "" Then
                     _CondicionSql = _CondicionSql & vbNewLine & " AND " & CondFiltroJornada
@@ -36,8 +36,9 @@ Partial Public Class __Jornadas
 
         rtn = MyBase.WinRellenaLista(StrGrid, CodigoLista, _CondicionSql, OrdenSql, TextoFiltro_DV, FiltroAdicional_DV, Anulacion_DV, Reiniciar, InstruccionSql, tipoGrupo, grupo)
         ' Runs after every refill, even when the base fill returns False, so the
-        ' selection-dependent state follows the new list.
-        FrmMaestroJornadas_SelectionChanged()
+        ' selection-dependent state follows the new list; not yet while the screen is being built
+        ' (its buttons come after its first fill).
+        If _FrmMaestroJornadas IsNot Nothing Then FrmMaestroJornadas_SelectionChanged()
         Return rtn
     End Function
 

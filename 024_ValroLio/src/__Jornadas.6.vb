@@ -45,8 +45,8 @@ Partial Public Class __Jornadas
             sSql = Replace(sSql, "{Condicion}", Condicion)
             sSql = Replace(sSql, "{Desde}", DB.SQL.A_Fecha(FechaDesde))
             sSql = Replace(sSql, "{Hasta}", DB.SQL.A_Fecha(FechaHasta))
-            sSql = Replace(sSql, "{TornosPerimetro}", _Fichajes.LordaNixTornosPerimetro)
-            sSql = Replace(sSql, "{TerminalesTeletrabajo}", _Fichajes.LordaNixTerminalesTeletrabajo)
+            sSql = Replace(sSql, "{TornosPerimetro}", _Fichajes.AdvSoftTornosPerimetro)
+            sSql = Replace(sSql, "{TerminalesTeletrabajo}", _Fichajes.AdvSoftTerminalesTeletrabajo)
 
             ' The type values are substituted as quoted text so the query can tag each clock-in
             ' pair as Jornada, Descanso or Error. These are the same strings that are compared

@@ -182,7 +182,7 @@ Partial Public Class __Jornadas
                                                           " AND FechaAnulacion IS NULL")
 
                             ' Only a non-annulled workday counts as existing.
-                            drJor = get_DataRow_C(sCondicion)
+                            drJor = DataRow_C(sCondicion)
 
                             If drJor Is Nothing Then
                                 Log.LogInfo(String.Format("{0} - Jornada no encontrada para el empleado {1} y fecha {2}. Se crea una nueva jornada en estado {3}", _
@@ -201,7 +201,7 @@ Partial Public Class __Jornadas
                                 ' A new day starts in EnProceso with an empty error list, typed
                                 ' Laboral, with reason Teletrabajo and origin Auto.
                                 idJornadaUltimoActualizado = Nuevo(Campos, Valores)
-                                drJor = Me.get_DataRow(idJornadaUltimoActualizado)
+                                drJor = Me.DataRow(idJornadaUltimoActualizado)
                                 ErroresJornada = New __Errores.ErrorList("", ","c)
 
                                 bProcesarMarcajes = True
@@ -361,10 +361,10 @@ Partial Public Class __Jornadas
                             Dim EstructuraEntrada As String = String.Empty
                             ' A terminal that is not found leaves the structure empty instead of
                             ' failing.
-                            Dim drTerm As DataRow = Me.Terminales.get_DataRow(Terminal)
+                            Dim drTerm As DataRow = Me.Terminales.DataRow(Terminal)
                             If Not drTerm Is Nothing Then EstructuraEntrada = DB.A_Texto(drTerm.Item("Estructura"))
                             Dim EstructuraSalida As String = String.Empty
-                            Dim drTermSig As DataRow = Me.Terminales.get_DataRow(Terminal_Sig)
+                            Dim drTermSig As DataRow = Me.Terminales.DataRow(Terminal_Sig)
                             If Not drTermSig Is Nothing Then EstructuraSalida = DB.A_Texto(drTermSig.Item("Estructura"))
 
                             Campos = {"IdJornada", "FechaJornada", "IdMarcajeEntrada", "TerminalEntrada", "EstructuraEntrada", "MarcajeEntrada", _

@@ -6,32 +6,6 @@ Imports DorraLor.Extensiones
 Partial Public Class __Jornadas
   Inherits NorsaNia.__Maestro
 
-#Region "Constantes"
-  ''' <summary>
-  ''' Calendar row for one employee on one date. {Empleado} and {Fecha} are replaced with a quoted
-  ''' text and a date literal before the query runs.
-  ''' </summary>
-  Const _sSqlEmpleado As String = "SELECT Empleado" & vbCrLf &
-                                  "      ,NombreCompleto" & vbCrLf &
-                                  "      ,Mando" & vbCrLf &
-                                  "      ,Plaza" & vbCrLf &
-                                  "      ,Estructura" & vbCrLf &
-                                  "      ,FechaAlta" & vbCrLf &
-                                  "      ,FechaCrea" & vbCrLf &
-                                  "      ,FechaIngreso" & vbCrLf &
-                                  "      ,FechaFinContrato" & vbCrLf &
-                                  "      ,FechaBaja" & vbCrLf &
-                                  "      ,Fecha" & vbCrLf &
-                                  "      ,Calendario" & vbCrLf &
-                                  "      ,Desde" & vbCrLf &
-                                  "      ,Hasta" & vbCrLf &
-                                  "      ,Jornada" & vbCrLf &
-                                  "      ,TipoJornada" & vbCrLf &
-                                  "  FROM V_RH_CalendarioEmpleados" & vbCrLf &
-                                  " WHERE Empleado = {Empleado}" & vbCrLf &
-                                  "   AND Fecha = {Fecha}"
-#End Region 'Constantes
-
 #Region "Métodos"
 
   ''' <summary>

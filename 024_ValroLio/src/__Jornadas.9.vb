@@ -3,29 +3,6 @@ Imports NorsaNia.Util
 Partial Public Class __Jornadas
     Inherits NorsaNia.__Maestro
 
-    ''' <summary>
-    ''' This loads calendar data for one employee and date. Only the first returned row is used.
-    ''' </summary>
-    Private Const _sSqlEmpleado As String = "SELECT Empleado" & vbCrLf &
-          "      ,NombreCompleto" & vbCrLf &
-          "      ,Mando" & vbCrLf &
-          "      ,Plaza" & vbCrLf &
-          "      ,Estructura" & vbCrLf &
-          "      ,FechaAlta" & vbCrLf &
-          "      ,FechaCrea" & vbCrLf &
-          "      ,FechaIngreso" & vbCrLf &
-          "      ,FechaFinContrato" & vbCrLf &
-          "      ,FechaBaja" & vbCrLf &
-          "      ,Fecha" & vbCrLf &
-          "      ,Calendario" & vbCrLf &
-          "      ,Desde" & vbCrLf &
-          "      ,Hasta" & vbCrLf &
-          "      ,Jornada" & vbCrLf &
-          "      ,TipoJornada" & vbCrLf &
-          "  FROM V_RH_CalendarioEmpleados" & vbCrLf &
-          " WHERE Empleado = {Empleado}" & vbCrLf &
-          "   AND Fecha = {Fecha}"
-
 #Region "Procesar Incidencias"
 
     ''' <summary>

@@ -7,7 +7,7 @@ Imports JalriLix
 Imports SW
 Imports SW.EnumTiposDato
 Imports DorraLor.Util
-Imports Comunes = Sw.Comunes
+Imports Comunes = SW
 Imports StrConfig.StrConfig
 
 

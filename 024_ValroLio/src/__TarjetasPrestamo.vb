@@ -389,7 +389,7 @@ Public Class __TarjetasPrestamo
         ' with no form only CondicionSql applies.
         Dim C As String = CondicionSql
         If _FMaestroTarjetasPrestamo IsNot Nothing Then
-            Dim C2 As String = _FMaestroTarjetasPrestamo(True)
+            Dim C2 As String = _FMaestroTarjetasPrestamo.FiltroBusqueda(True)
             If C2 <> "" Then
                 If C <> "" Then
                     C &= vbCrLf & " AND " & C2
@@ -401,7 +401,7 @@ Public Class __TarjetasPrestamo
         Dim OK As Boolean = MyBase.WinRellenaLista(StrGrid, CodigoLista, C, OrdenSql, TextoFiltro_DV, FiltroAdicional_DV, Anulacion_DV, Reiniciar, InstruccionSql, tipoGrupo, grupo)
         ' Re-evaluates the buttons after the reload, because the current row or its
         ' FechaDevolucion may have changed.
-        FrmMaestroTarjetasPrestamo_SelectionChanged()
+        If _FMaestroTarjetasPrestamo IsNot Nothing Then FrmMaestroTarjetasPrestamo_SelectionChanged()
         Return OK
     End Function 'WinRellenaLista
 #End Region 'Maestro

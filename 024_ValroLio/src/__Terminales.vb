@@ -33,7 +33,7 @@ Public Class __Terminales
 
     Public ReadOnly Property LordaNixDB As SW.__DB
         Get
-            Return _Fichajes.LordaNixDB
+            Return _Fichajes.AdvSoftDB
         End Get
     End Property 'LordaNixDB
 

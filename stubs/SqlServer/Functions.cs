@@ -29,7 +29,7 @@ namespace SqlServerStandIn
         internal static string Text(DateTime d) => d.ToString("yyyy-MM-dd HH:mm:ss.FFFFFFF", Inv);
 
         static readonly string[] Iso = { "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm", "yyyy-MM-dd", "yyyy-MM-ddTHH:mm:ss.FFFFFFF",
-            "yyyyMMdd HH:mm:ss.FFF", "yyyyMMdd HH:mm", "yyyyMMdd", "HH:mm:ss.FFFFFFF", "HH:mm", "yyyy/MM/dd", "yyyy/MM/dd HH:mm:ss" };
+            "yyyyMMdd HH:mm:ss.FFF", "yyyyMMdd HH:mm", "yyyyMMdd", "HH:mm:ss.FFFFFFF", "HH:mm", "H:mm:ss", "H:mm", "yyyy/MM/dd", "yyyy/MM/dd HH:mm:ss" };
         static readonly string[] Dmy = { "d/M/yyyy H:mm:ss", "d/M/yyyy H:mm", "d/M/yyyy", "d-M-yyyy", "d.M.yyyy", "d/M/yy", "d-M-yyyy H:mm:ss", "d.M.yyyy H:mm:ss" };
         static readonly string[] Mdy = { "M/d/yyyy H:mm:ss", "M/d/yyyy H:mm", "M/d/yyyy", "M/d/yy", "M-d-yyyy" };
 

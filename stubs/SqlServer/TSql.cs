@@ -46,7 +46,7 @@ namespace SqlServerStandIn
             "NOLOCK","READUNCOMMITTED","UPDLOCK","ROWLOCK","PAGLOCK","TABLOCK","TABLOCKX","HOLDLOCK","READPAST","XLOCK","NOWAIT",
             "SERIALIZABLE","READCOMMITTED","REPEATABLEREAD","INDEX","FORCESEEK" };
         static readonly HashSet<string> Unsupported = new HashSet<string>(StringComparer.OrdinalIgnoreCase) {
-            "STR","REPLICATE","SPACE","STUFF","PATINDEX","OBJECT_ID","STRING_AGG","STRING_SPLIT",
+            "STR","REPLICATE","SPACE","STUFF","OBJECT_ID","STRING_SPLIT",
             "TRY_CONVERT","TRY_CAST","PARSE","CHOOSE","EOMONTH","DATEFROMPARTS","DATENAME","OPENQUERY","OPENROWSET","PIVOT","UNPIVOT","APPLY" };
 
         /// <summary>{translated SQL, "D" when it changes the schema, databases to attach separated by ';'}.</summary>
@@ -244,6 +244,7 @@ namespace SqlServerStandIn
                 case "WITH": break;
                 default: throw NS(first == "" ? Text(st) : first);
             }
+            if (first == "SELECT" || first == "WITH") OrderByQualify(st);
             return new[] { Text(st) };
         }
 
@@ -266,6 +267,7 @@ namespace SqlServerStandIn
                 else if (n.Kind == K.Word && n.Text.StartsWith("#")) throw NS("temporary table " + n.Text);
                 else if (n.Kind == K.Word && (n.Is("FOR") && Next(l, i) > 0 && l[Next(l, i)].Is("XML") || n.Is("OUTPUT") || n.Is("APPLY") || n.Is("PIVOT") || n.Is("UNPIVOT")))
                     throw NS(n.Text.ToUpperInvariant() + (n.Is("FOR") ? " XML" : ""));
+                else if (n.Is("OPTION") && Next(l, i) > 0 && l[Next(l, i)].Kind == K.Group) { l.RemoveRange(i, Next(l, i) - i + 1); i--; } // query hints
                 else if (n.Kind == K.Param && n.Text.StartsWith("@@"))
                 {
                     switch (n.Text.ToUpperInvariant())
@@ -278,6 +280,7 @@ namespace SqlServerStandIn
                 }
             }
             RemoveHints(l);
+            ValuesTables(l);
             Functions(l);
             Top(l);
             DateLiterals(l);
@@ -312,6 +315,46 @@ namespace SqlServerStandIn
                 int p = Prev(l, i);
                 if (p >= 0 && l[p].Is("WITH")) { l.RemoveRange(p, i - p + 1); i = p - 1; }
                 else if (p >= 0 && l[p].Kind == K.Word && !Keywords.Contains(l[p].Text)) { l.RemoveAt(i); i--; }
+            }
+        }
+
+        /// <summary>
+        /// ORDER BY x where the select list has t.x unaliased: SQL Server takes the output column, SQLite
+        /// finds x ambiguous when another table has it too; ORDER BY t.x.
+        /// </summary>
+        static void OrderByQualify(List<N> l)
+        {
+            int o = -1, s = -1;
+            for (int i = 0; i < l.Count; i++) if (l[i].Is("ORDER") && Next(l, i) > 0 && l[Next(l, i)].Is("BY")) o = i;
+            for (int i = o - 1; i >= 0 && s < 0; i--) if (l[i].Is("SELECT")) s = i;
+            int f = s < 0 ? -1 : Find(l, s, "FROM");
+            if (f < 0 || f > o) return;
+            var cols = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+            foreach (var item in Split(l.GetRange(s + 1, f - s - 1), K.Comma))
+            {
+                Trim(item);
+                if (item.Count == 1 && item[0].Parts != null && item[0].Parts.Count == 2) cols[item[0].Last] = item[0].ToString();
+            }
+            for (int i = Next(l, o) + 1; i < l.Count; i++)
+                if (l[i].Kind == K.Word && l[i].Parts == null && cols.TryGetValue(N.Bare(l[i].Text), out var q)) l[i] = Raw(q);
+        }
+
+        /// <summary>(VALUES (a, b), (c, d)) AS t(x, y): (SELECT a AS x, b AS y UNION ALL SELECT c, d) AS t.</summary>
+        static void ValuesTables(List<N> l)
+        {
+            for (int i = 0; i < l.Count; i++)
+            {
+                if (l[i].Kind != K.Group || l[i].Items.Count == 0 || !l[i].Items[Math.Max(0, Next(l[i].Items, -1))].Is("VALUES")) continue;
+                int j = Next(l, i);
+                if (j > 0 && l[j].Is("AS")) j = Next(l, j);
+                int k = j > 0 ? Next(l, j) : -1;
+                if (k < 0 || l[k].Kind != K.Group) continue;
+                var cols = Args(l[k]).Select(Text).ToList();
+                var items = l[i].Items.Skip(Next(l[i].Items, -1) + 1).ToList();
+                var rows = Split(items, K.Comma).Select(r => { Trim(r); return Args(r[0]).Select(Text).ToList(); }).ToList();
+                var sel = string.Join(" UNION ALL ", rows.Select((r, n) => "SELECT " + string.Join(", ", r.Select((v, c) => n == 0 ? v + " AS " + cols[c] : v))));
+                l.RemoveAt(k);
+                l[i] = Raw("(" + sel + ")");
             }
         }
 
@@ -357,6 +400,13 @@ namespace SqlServerStandIn
                 case "CHARINDEX":
                     if (a.Count > 2) throw NS("CHARINDEX with a start");
                     return Raw("instr(" + A(1) + "," + A(0) + ")", 'N');
+                case "PATINDEX":
+                    {
+                        var pat = A(0);
+                        if (!Regex.IsMatch(pat, "^'%[^%_\\[']+%'$")) throw NS("PATINDEX with pattern " + pat);
+                        return Raw("instr(" + A(1) + ",'" + pat.Substring(2, pat.Length - 4) + "')", 'N');
+                    }
+                case "STRING_AGG": return Raw("group_concat(" + A(0) + "," + A(1) + ")", 'T');
                 case "LEFT": return Raw("TSQL_LEFT(" + A(0) + "," + A(1) + ")", 'T');
                 case "RIGHT": return Raw("TSQL_RIGHT(" + A(0) + "," + A(1) + ")", 'T');
                 case "DATEADD": case "DATEDIFF": case "DATEPART":

@@ -53,7 +53,8 @@ Public Class __Email
         Try
             Dim destinos = Lista(para)
             Dim grupos As IEnumerable(Of List(Of String)) = If(unoPorDestinatario, destinos.Select(Function(d) New List(Of String) From {d}), {destinos})
-            Using cliente As New SmtpClient(Servidor, Puerto)
+            Using cliente As SmtpClient = NuevoClienteSmtp()
+                cliente.Host = Servidor : cliente.Port = Puerto
                 cliente.EnableSsl = Ssl
                 If Not Anonimo AndAlso Usuario <> "" Then cliente.Credentials = New NetworkCredential(Usuario, _password)
                 For Each g In grupos

@@ -85,6 +85,7 @@ namespace DevExpress.XtraEditors
         }
         protected virtual void OnEditValueChanged()
         {
+            if (Properties.IsLoading) return; // a value set while the designer initializes the editor raises nothing
             EditValueChanged?.Invoke(this, EventArgs.Empty);
             Properties.RaiseEditValueChanged(this);
             Modified?.Invoke(this, EventArgs.Empty);

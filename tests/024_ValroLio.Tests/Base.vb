@@ -1,0 +1,106 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' ValroLio's database and the access-control one (Advanced), fresh for each test on the SQL Server
+''' stand-in under the names the program's ValroLio.ini gives them: the system tables with the
+''' program's menu, the RH_ tables of the company schema and 024's scripts. ADMIN is signed in and
+''' the program's __Fichajes stands on that sign-in. The helpers write the input the other systems
+''' would: employees on a Monday-to-Friday 8:00-16:00 calendar, clock-ins and accesses in Advanced.
+''' </summary>
+Public Class Base
+    Implements IDisposable
+
+    Public ReadOnly Fichajes As __Fichajes
+    Public ReadOnly Db As SW.__DB
+    Public ReadOnly Adv As SW.__DB
+    ''' <summary>A Monday three weeks back: the days of its week are all past.</summary>
+    Public ReadOnly Lunes As Date = Today.AddDays(-21 - (Today.DayOfWeek + 6) Mod 7)
+
+    Public Sub New()
+        SW.Util.lanzarExcepcion = True
+        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        Dim bin = AppDomain.CurrentDomain.BaseDirectory
+        Dim raiz = Path.GetFullPath(Path.Combine(bin, "..", "..", "..", ".."))
+        Dim sistema = Path.Combine(raiz, "027_StrTrazabilidad", "src", "Sql"), propio = Path.Combine(raiz, "024_ValroLio", "src", "Sql")
+        For Each f In {"ValroLio.db", "Advanced.db"}
+            File.Delete(Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), f))
+        Next
+        Dim empresa = String.Concat(Regex.Matches(File.ReadAllText(Path.Combine(sistema, "Empresa.sql")), "^CREATE TABLE RH_\w+ \(.*?^\);\r?\n", RegexOptions.Singleline Or RegexOptions.Multiline).Cast(Of Match).Select(Function(m) m.Value))
+        Script("ValroLio", File.ReadAllText(Path.Combine(sistema, "Sistema.sql")), File.ReadAllText(Path.Combine(sistema, "Sistema.Datos.sql")))
+        ' The StrAuth columns that the branch parameters and the branch audit use (023's part of Sistema.sql), while it lacks them.
+        If Not Regex.IsMatch(File.ReadAllText(Path.Combine(sistema, "Sistema.sql")), "CREATE TABLE S_ParametrosRama \([^;]*IdPadre") Then
+            Script("ValroLio", "ALTER TABLE S_ParametrosRama ADD Assembly varchar(250), Tipo varchar(250), Opcional varchar(50), Orden int, IdPadre int;" & vbLf &
+                   "ALTER TABLE S_AuditoriaRamas ADD IdFormulario int, IdArbol int, IdUsuario int, Usuario varchar(20), IdAplicacion int, Aplicacion varchar(50), IdPerfilAplicacion int, Perfil varchar(20), IdEntorno int, Entorno varchar(20), Ruta varchar(500);" & vbLf)
+        End If
+        Script("ValroLio", empresa, File.ReadAllText(Path.Combine(propio, "ValroLio.sql")), File.ReadAllText(Path.Combine(propio, "ValroLio.Datos.sql")))
+        Script("Advanced", File.ReadAllText(Path.Combine(propio, "Advanced.sql")))
+        Dim ident = NorsaNia.__Identificacion.__CrearIdentificacion("ValroLio", "ADMIN", "", New StrConfig.__Config("ValroLio", "", "", bin))
+        Fichajes = New __Fichajes(New StrAuth.__Auth("ValroLio", ident))
+        Db = Fichajes.DB
+        Adv = Fichajes.AdvSoftDB
+    End Sub
+
+    Private Shared Sub Script(base As String, ParamArray textos As String())
+        Dim db As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=" & base, base)
+        For Each texto In textos
+            For Each s In Regex.Split(texto, ";[ \t]*\r?\n")
+                s = Regex.Replace(s, "^\s*--.*$", "", RegexOptions.Multiline).Trim
+                If s <> "" Then db.EjecutarSql(s, False)
+            Next
+        Next
+        db.Conexion.Close()
+    End Sub
+
+    Public Sub Sql(s As String)
+        Db.EjecutarSql(s, False)
+    End Sub
+
+    Public Function Valor(s As String) As String
+        Return Db.DimeValorCampo(s)
+    End Function
+
+    ''' <summary>The workday of an employee and day.</summary>
+    Public Function Jornada(empleado As String, fecha As Date) As DataRow
+        Return Fichajes.Jornadas.DataRow_C("Empleado = '" & empleado & "' AND Fecha = " & Db.SQL.A_Fecha(fecha) & " AND FechaAnulacion IS NULL", False)
+    End Function
+
+    ''' <summary>An employee of post P1 (structure PROD) on calendar CAL1, from a year back (or only until baja).</summary>
+    Public Sub Empleado(codigo As String, Optional baja As Date = Nothing)
+        If Valor("SELECT COUNT(*) FROM RH_Plazas") = "0" Then
+            Sql("INSERT INTO RH_Estructuras (Estructura, Nombre, Orden) VALUES ('PROD', 'Producción', 1)")
+            Sql("INSERT INTO RH_Plazas (Plaza, Nombre, Estructura) VALUES ('P1', 'Operario', 'PROD')")
+            Sql("INSERT INTO RH_Calendarios (Calendario, Nombre) VALUES ('CAL1', 'Lunes a viernes')")
+            For d = 0 To 60
+                Dim f = Lunes.AddDays(d - 14)
+                Dim laboral = f.DayOfWeek <> DayOfWeek.Saturday AndAlso f.DayOfWeek <> DayOfWeek.Sunday
+                Sql(String.Format("INSERT INTO RH_CalendariosLin (Calendario, Fecha, Desde, Hasta, Jornada) VALUES ('CAL1', {0}, '{1}', '{2}', {3})",
+                                  Db.SQL.A_Fecha(f), If(laboral, "08:00", "00:00"), If(laboral, "16:00", "00:00"), If(laboral, 8, 0)))
+            Next
+        End If
+        Sql(String.Format("INSERT INTO RH_Empleados (Empleado, NombreCompleto, Mando, Plaza, Calendario, FechaIngreso, FechaBaja, FechaCrea) VALUES ('{0}', 'Empleado {0}', 'M01', 'P1', 'CAL1', {1}, {2}, {1})",
+                          codigo, Db.SQL.A_Fecha(Today.AddYears(-1)), If(baja = Nothing, "NULL", Db.SQL.A_Fecha(baja))))
+    End Sub
+
+    ''' <summary>A clock-in at an attendance terminal of Advanced ("HH:mm", E or S).</summary>
+    Public Sub Marcaje(empleado As String, fecha As Date, hora As String, tipoMov As String, Optional terminal As Integer = 4001)
+        Adv.EjecutarSql(String.Format("INSERT INTO Marcajes (Empresa, Productor, Terminal, TipoMov, Fecha, Hora, FechaHoraReal) VALUES (6, '{0}', {1}, '{2}', {3}, '{4}', {5})",
+                                      empleado, terminal, tipoMov, Adv.SQL.A_Fecha(fecha), hora, Adv.SQL.A_Fecha(fecha.Add(TimeSpan.Parse(hora)), True)), False)
+    End Sub
+
+    ''' <summary>A pass through a door or turnstile of Advanced (the perimeter turnstile 4201 unless said).</summary>
+    Public Sub Acceso(empleado As String, fecha As Date, hora As String, tipoMov As String, Optional terminal As Integer = 4201)
+        Adv.EjecutarSql(String.Format("INSERT INTO Acc_Accesos (Empresa, Productor, Terminal, TipoMov, Tarjeta, Fecha, Hora) VALUES (6, '{0}', {1}, '{2}', '{0}', {3}, '{4}')",
+                                      empleado, terminal, tipoMov, Adv.SQL.A_Fecha(fecha), hora), False)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            Db.Conexion.Close()
+            Adv.Conexion.Close()
+        Catch
+        End Try
+    End Sub
+
+End Class
