@@ -21,7 +21,7 @@ Public Class FPropiedadesControl
 
             ' Sets the dialog's starting font from the current fields. Only the name and the style
             ' flags are copied back below, so the size field keeps its own value.
-            If CoFuente.Text <> "" Then dlgfont.Font = New Drawing.Font(CoFuente.Text, CoTamaFuente.Text.A_Double, FS)
+            If CoFuente.Text <> "" Then dlgfont.Font = New Drawing.Font(CoFuente.Text, CSng(CoTamaFuente.Text.A_Double), FS)
 
 
             If dlgfont.ShowDialog() = Windows.Forms.DialogResult.OK Then
