@@ -58,7 +58,7 @@ Partial Class FPropiedades
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSB_Aceptar, Me.TSB_Cancelar})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.Size = New System.Drawing.Size(480, 25)
+        Me.ToolStrip1.Size = New System.Drawing.Size(540, 25)
         Me.ToolStrip1.TabIndex = 0
         '
         'TSB_Aceptar
@@ -261,7 +261,7 @@ Partial Class FPropiedades
         'ChControlBox
         '
         Me.ChControlBox.AutoSize = True
-        Me.ChControlBox.Location = New System.Drawing.Point(330, 35)
+        Me.ChControlBox.Location = New System.Drawing.Point(390, 35)
         Me.ChControlBox.Name = "ChControlBox"
         Me.ChControlBox.TabIndex = 13
         Me.ChControlBox.Text = "Cuadro de control"
@@ -270,7 +270,7 @@ Partial Class FPropiedades
         'ChIcono
         '
         Me.ChIcono.AutoSize = True
-        Me.ChIcono.Location = New System.Drawing.Point(330, 61)
+        Me.ChIcono.Location = New System.Drawing.Point(390, 61)
         Me.ChIcono.Name = "ChIcono"
         Me.ChIcono.TabIndex = 14
         Me.ChIcono.Text = "Icono"
@@ -278,7 +278,7 @@ Partial Class FPropiedades
         'ChMaximizar
         '
         Me.ChMaximizar.AutoSize = True
-        Me.ChMaximizar.Location = New System.Drawing.Point(330, 87)
+        Me.ChMaximizar.Location = New System.Drawing.Point(390, 87)
         Me.ChMaximizar.Name = "ChMaximizar"
         Me.ChMaximizar.TabIndex = 15
         Me.ChMaximizar.Text = "Maximizar"
@@ -287,7 +287,7 @@ Partial Class FPropiedades
         'ChMinimizar
         '
         Me.ChMinimizar.AutoSize = True
-        Me.ChMinimizar.Location = New System.Drawing.Point(330, 113)
+        Me.ChMinimizar.Location = New System.Drawing.Point(390, 113)
         Me.ChMinimizar.Name = "ChMinimizar"
         Me.ChMinimizar.TabIndex = 16
         Me.ChMinimizar.Text = "Minimizar"
@@ -296,7 +296,7 @@ Partial Class FPropiedades
         'ChBarraTareas
         '
         Me.ChBarraTareas.AutoSize = True
-        Me.ChBarraTareas.Location = New System.Drawing.Point(330, 139)
+        Me.ChBarraTareas.Location = New System.Drawing.Point(390, 139)
         Me.ChBarraTareas.Name = "ChBarraTareas"
         Me.ChBarraTareas.TabIndex = 17
         Me.ChBarraTareas.Text = "Barra de tareas"
@@ -305,7 +305,7 @@ Partial Class FPropiedades
         'ChSiempreVisible
         '
         Me.ChSiempreVisible.AutoSize = True
-        Me.ChSiempreVisible.Location = New System.Drawing.Point(330, 165)
+        Me.ChSiempreVisible.Location = New System.Drawing.Point(390, 165)
         Me.ChSiempreVisible.Name = "ChSiempreVisible"
         Me.ChSiempreVisible.TabIndex = 18
         Me.ChSiempreVisible.Text = "Siempre visible"
@@ -314,7 +314,7 @@ Partial Class FPropiedades
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(480, 350)
+        Me.ClientSize = New System.Drawing.Size(540, 350)
         Me.Controls.Add(Me.ChSiempreVisible)
         Me.Controls.Add(Me.ChBarraTareas)
         Me.Controls.Add(Me.ChMinimizar)

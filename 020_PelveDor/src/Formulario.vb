@@ -49,6 +49,7 @@ Public Class Formulario
         AddHandler e.Control.MouseMove, AddressOf Control_MouseMove
         AddHandler e.Control.MouseUp, AddressOf Control_MouseUp
         AddHandler e.Control.ControlAdded, AddressOf Formulario_ControlAdded
+        e.Control.ContextMenu = Nothing   ' a TextBox under Mono keeps its own edit menu otherwise
         e.Control.ContextMenuStrip = CM
     End Sub
 
