@@ -30,7 +30,7 @@ Public Class FMain
             If z_StrDb Is Nothing Then Exit Function
             TSL_Conexion.Text = z_StrDb.CnxNombre
             If Not __Gadget.ComprobarEstructura(z_StrDb) Then Exit Function
-            z_StrDb.LV_Rellenar(LV, "SELECT CODIGO,NOMBRE,TITULO FROM ZG_FORMULARIO ORDER BY CODIGO", Nothing, Nothing, True, 90)
+            z_StrDb.LV_Rellenar(LV, "SELECT CODIGO,NOMBRE,TITULO FROM ZG_FORMULARIO ORDER BY CODIGO")
             Return True
         Catch ex As Exception
             MostrarError(ex)

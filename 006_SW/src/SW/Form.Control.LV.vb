@@ -104,8 +104,12 @@ Namespace SW.Form
                             If props.TryGetValue(i, p) AndAlso p.Ancho > 0 Then
                                 lv.Columns(i).Width = p.Ancho
                             Else
-                                lv.AutoResizeColumn(i, If(lv.Items.Count > 0, WF.ColumnHeaderAutoResizeStyle.ColumnContent, WF.ColumnHeaderAutoResizeStyle.HeaderSize))
-                                If lv.Columns(i).Width < anchoMinimo Then lv.Columns(i).Width = anchoMinimo
+                                ' Measured here: ListView.AutoResizeColumn gives 0 under Mono.
+                                Dim ancho = WF.TextRenderer.MeasureText(lv.Columns(i).Text, lv.Font).Width
+                                For Each it As WF.ListViewItem In lv.Items
+                                    If i < it.SubItems.Count Then ancho = Math.Max(ancho, WF.TextRenderer.MeasureText(it.SubItems(i).Text, If(it.Font, lv.Font)).Width)
+                                Next
+                                lv.Columns(i).Width = Math.Max(ancho + 12, anchoMinimo)
                             End If
                         Next
                     End If

@@ -31,9 +31,10 @@ Public Class FDbSeleccionarCnx
         tabla.Controls.Add(TCadena)
         tabla.Controls.Add(New WF.Label With {.Text = "Nombre:", .AutoSize = True})
         tabla.Controls.Add(TNombre)
-        For Each n In [Enum].GetNames(GetType(SL.__DB.TiposConexion))
-            Dim v = CType([Enum].Parse(GetType(SL.__DB.TiposConexion), n), SL.__DB.TiposConexion)
-            If v <> SL.__DB.TiposConexion.Ninguno AndAlso [Enum].GetName(GetType(SL.__DB.TiposConexion), v) = n Then CoTipo.Items.Add(n)
+        Dim vistos As New HashSet(Of SL.__DB.TiposConexion)   ' an alias shares its value: the first name (as declared) is listed
+        For Each f In GetType(SL.__DB.TiposConexion).GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static)
+            Dim v = CType(f.GetValue(Nothing), SL.__DB.TiposConexion)
+            If v <> SL.__DB.TiposConexion.Ninguno AndAlso vistos.Add(v) Then CoTipo.Items.Add(f.Name)
         Next
         If CoTipo.Items.Count > 0 Then CoTipo.SelectedIndex = 0
         Dim botones As New WF.FlowLayoutPanel With {.Dock = WF.DockStyle.Bottom, .Height = 36, .FlowDirection = WF.FlowDirection.RightToLeft}
