@@ -34,11 +34,6 @@ Public Class Base
         Empresa = New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa1", "SCIC", Nothing)
         Dim esquema = File.ReadAllText(Path.Combine(sql, "Sistema.sql"))
         Script(Sistema, esquema)
-        ' The Excel exports' table, while the shipped schema lacks it.
-        If Not esquema.Contains("CREATE TABLE UT_Excelerator") Then
-            Script(Sistema, "CREATE TABLE UT_Excelerator (Excelerator varchar(15) NOT NULL PRIMARY KEY, Nombre varchar(100), Tipo varchar(20), ISql text, " &
-                   "UsuarioCrea varchar(20), FechaCrea datetime, UsuarioModifica varchar(20), FechaModifica datetime, UsuarioAnulacion varchar(20), FechaAnulacion datetime, Observaciones text)")
-        End If
         Sistema.NuevoRegistro("UT_Excelerator", {"Excelerator", "Nombre", "ISql"}, {"FACTURAS", "Facturas", "SELECT COD_FACTURA, COD_TERCERO, Total_Eur, Estado FROM Empresa1..TB_CABFACT"})
         Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(Sistema))
         Sistema.NuevoRegistro("ZI_INFORMES", {"INFORME", "NOMBRE", "CAPITULO", "N_COPIAS", "X_INI", "Y_INI", "COEF_X", "COEF_Y", "MOTOR"}, {"FRA", "Factura", "Ventas", 1, 0, 0, 1, 1, "DX"})

@@ -636,3 +636,17 @@ CREATE TABLE UT_Mail (
     FechaModifica datetime,
     Observaciones text
 );
+
+CREATE TABLE UT_Excelerator (
+    Excelerator varchar(15) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    Tipo varchar(20),
+    ISql text,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text
+);
