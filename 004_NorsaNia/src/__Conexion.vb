@@ -278,11 +278,12 @@ Public Class __Conexion
     ''' <summary>Shows the data dictionary of a database.</summary>
     Public Function WinPantallaDiccionario(Optional config As Object = Nothing, Optional base As BasesDeDatos = BasesDeDatos.Principal) As Boolean
         Dim d As SW.__DB = Db(base)
-        If d Is Nothing OrElse d.Diccionario Is Nothing Then
+        If d Is Nothing Then
             SW.Util.DarMensaje("La base de datos no tiene diccionario")
             Return False
         End If
-        Return d.Diccionario.w_Mostrar(Nothing, d)
+        ' Without a dictionary file the window shows the tables the database itself reports.
+        Return SW.__Diccionario.__w_Mostrar(d.Diccionario, Nothing, d)
     End Function
 
     Private ReadOnly _maestros As New Dictionary(Of String, __Maestro)(StringComparer.OrdinalIgnoreCase)

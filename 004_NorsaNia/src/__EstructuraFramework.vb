@@ -35,7 +35,7 @@ Friend Module __EstructuraFramework
         Tabla(est, db, "UT_Eventos", "IdEvento", "IdEvento INT ID", "Tipo VARCHAR 50", "Desencadenador VARCHAR 50", "Nombre VARCHAR 100", "Accion TEXT", "Condicion TEXT", "Orden INT")
         Tabla(est, db, "UT_SqlPredefinidas", "IdSql", "IdSql INT ID", "Nombre VARCHAR 100", "Maestro VARCHAR 100", "SentenciaSql TEXT", "Orden INT")
         Tabla(est, db, "UT_Fechas", "IdFecha", "IdFecha INT ID", "Fecha DATETIME", "Nombre VARCHAR 100", "Festivo BIT", "Delegacion VARCHAR 20")
-        Tabla(est, db, "UT_GestionCambios", "IdCambio", "IdCambio INT ID", "Maestro VARCHAR 100", "Registro VARCHAR 100", "Asunto VARCHAR 200", "Descripcion TEXT", "Estado VARCHAR 20")
+        Tabla(est, db, "UT_GestionCambios", "IdCambio", "IdCambio INT ID", "Maestro VARCHAR 100", "Registro VARCHAR 100", "Asunto VARCHAR 200", "Descripcion TEXT", "Estado VARCHAR 20", "IdApp INT")
         Tabla(est, db, "UT_CodigosAlternativos", "IdCodigo", "IdCodigo INT ID", "Maestro VARCHAR 100", "Tipo VARCHAR 50", "CodigoOrigen VARCHAR 100", "CodigoAlternativo VARCHAR 100")
         Tabla(est, db, "UT_GruposTipos", "TipoGrupo", "TipoGrupo VARCHAR 20 PK", "Nombre VARCHAR 100", "Maestro VARCHAR 100")
         Tabla(est, db, "UT_Grupos", "TipoGrupo,Grupo", "TipoGrupo VARCHAR 20 PK", "Grupo VARCHAR 20 PK", "Nombre VARCHAR 100", "Orden INT")

@@ -101,11 +101,12 @@ Partial Public Class __Identificacion
 
     ''' <summary>The data dictionary of the system database.</summary>
     Public Function WinPantallaDiccionarioSistema() As Boolean
-        If _db Is Nothing OrElse _db.Diccionario Is Nothing Then
+        If _db Is Nothing Then
             SW.Util.DarMensaje("La base de datos del sistema no tiene diccionario")
             Return False
         End If
-        Return _db.Diccionario.w_Mostrar(Nothing, _db)
+        ' Without a dictionary file the window shows the tables the database itself reports.
+        Return SW.__Diccionario.__w_Mostrar(_db.Diccionario, Nothing, _db)
     End Function
 
     ''' <summary>A short code a user can start a program with instead of his name: eight hexadecimal digits derived from the user and the program.</summary>

@@ -592,6 +592,24 @@ CREATE TABLE T_Version (
     Equipo varchar(100)
 );
 
+-- Change management of StrAuth's applications (NorsaNia __Conexion.GestionCambios, filtered by IdApp).
+CREATE TABLE UT_GestionCambios (
+    IdCambio int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Maestro varchar(100),
+    Registro varchar(100),
+    Asunto varchar(200),
+    Descripcion text,
+    Estado varchar(20),
+    IdApp int,
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
 CREATE TABLE UT_Mail (
     IdMail int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Mail varchar(15) NOT NULL,
