@@ -280,7 +280,7 @@ namespace DevExpress.XtraEditors
             get => visibility;
             set { visibility = value; Panel1Collapsed = value == SplitPanelVisibility.Panel2; Panel2Collapsed = value == SplitPanelVisibility.Panel1; }
         }
-        public SplitCollapsePanel CollapsePanel { get => collapsePanel; set => collapsePanel = value; }
+        public SplitCollapsePanel CollapsePanel { get => collapsePanel; set { collapsePanel = value; if (collapsed) { Panel1Collapsed = false; Panel2Collapsed = false; Collapsed = true; } } }
         public bool Collapsed
         {
             get => collapsed;
