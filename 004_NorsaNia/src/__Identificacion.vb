@@ -192,6 +192,7 @@ Partial Public Class __Identificacion
         End If
         If ok Then ok = LeerUsuario(usuario)
         _usuario.Autenticado = ok
+        If ok Then LeerPerfilAplicacion()
         BorrarCache()
         Return ok
     End Function

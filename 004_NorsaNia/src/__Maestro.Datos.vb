@@ -314,6 +314,8 @@ Partial Public Class __Maestro
         If Not TienePermiso(Acciones.Borrar) Then Return False
         If String.IsNullOrWhiteSpace(CondicionUnica) Then Throw New Exception("Borrar: condición vacía en " & NombreMaestro)
         Dim dr As DataRow = DataRow_C(CondicionUnica, False)
+        ' Nothing meets the condition: there is nothing to delete (the masters delete their dependants this way first).
+        If dr Is Nothing Then Return True
         If Eventos IsNot Nothing AndAlso Eventos.ExistenEventos(TipoEvento, "BorrarAntes") Then Eventos.EjecutarEvento(TipoEvento, "BorrarAntes", dr)
         Dim n As Integer = Database.EjecutarSql("DELETE FROM " & Tabla & " WHERE " & CondicionUnica, False)
         If n <= 0 Then Return False
