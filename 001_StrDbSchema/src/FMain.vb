@@ -271,8 +271,7 @@ Salida:
             Dim NombreArchivo As String
             NombreArchivo = SW.Util.FormGuardarArchivo("Archivos XSD", "*.XSD", "Archivos XSD|*.XSD")
 
-            ' Only Nothing is checked here, not an empty string.
-            If IsNothing(NombreArchivo) = False Then
+            If NombreArchivo <> "" Then
 
                 Dim SchemaXml As String
                 SchemaXml = StrDB.XML_GeneraSchemaTablas("*")
@@ -306,7 +305,7 @@ Salida:
             Dim NombreArchivo As String
             NombreArchivo = SW.Util.FormAbrirArchivo("Archivo XSD con la estructura", "*.XSD", "Archivos XSD|*.XSD", False)
 
-            If IsNothing(NombreArchivo) = False Then
+            If NombreArchivo <> "" Then
 
                 Dim Ds1 As New System.Data.DataSet
                 Ds1 = StrDB.XML_GeneraDataSet("", NombreArchivo)
@@ -330,7 +329,7 @@ Salida:
             Dim NombreArchivo As String
             NombreArchivo = SW.Util.FormGuardarArchivo("Archivo SCH a generar", "*.SCH", "Archivos SCH|*.SCH")
 
-            If IsNothing(NombreArchivo) = False Then
+            If NombreArchivo <> "" Then
 
                 Dim nomsChm As String
                 ' STR_SCHEMA is only the suggested default. A cancelled InputBox gives an empty
@@ -355,7 +354,7 @@ Salida:
             Dim NombreArchivo As String
             NombreArchivo = SW.Util.FormAbrirArchivo("Archivo SCH a importar", "*.SCH", "Archivos SCH|*.SCH", False)
 
-            If IsNothing(NombreArchivo) = False Then
+            If NombreArchivo <> "" Then
                 If StrDB.Info.SCH_ImportarSchema(NombreArchivo) = True Then
                     MsgBox("Esquema importado correctamente")
                 Else

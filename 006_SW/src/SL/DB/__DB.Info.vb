@@ -387,10 +387,13 @@ Namespace SL
                 Return _db.SQL.PonComillas(valor)
             End Function
 
-            ''' <summary>Writes the schema of every table to an XML schema file.</summary>
-            Public Function SCH_GenerarSchema(archivo As String, Optional tablas As String = "*") As Boolean
+            ''' <summary>Writes the schema of every table to an XML schema file, named nombreSchema when given.</summary>
+            Public Function SCH_GenerarSchema(archivo As String, Optional nombreSchema As String = "") As Boolean
                 Try
-                    IO.File.WriteAllText(archivo, _db.XML_GeneraSchemaTablas(If(tablas = "", "*", tablas)))
+                    Dim ds As New DataSet
+                    ds.ReadXmlSchema(New IO.StringReader(_db.XML_GeneraSchemaTablas("*")))
+                    If nombreSchema <> "" Then ds.DataSetName = nombreSchema
+                    ds.WriteXmlSchema(archivo)
                     Return True
                 Catch ex As Exception
                     _db.MostrarErrorSql(ex, archivo)
