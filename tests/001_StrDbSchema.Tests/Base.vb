@@ -7,7 +7,14 @@ Imports System.Text.RegularExpressions
 ''' </summary>
 Public Module Base
 
-    Public ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath, "StrDbSchema.Tests")
+    ''' <summary>The files of a run, emptied at its start (the file dialogs list it).</summary>
+    Public ReadOnly Carpeta As String = Vaciar(Path.Combine(Path.GetTempPath, "StrDbSchema.Tests"))
+
+    Private Function Vaciar(carpeta As String) As String
+        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        Directory.CreateDirectory(carpeta)
+        Return carpeta
+    End Function
 
     ''' <summary>A new database holding the named tables of the shipped schema.</summary>
     Public Function NuevaDb(ParamArray tablas As String()) As SW.__DB
@@ -31,10 +38,7 @@ Public Module Base
     End Function
 
     Public Function Archivo(nombre As String) As String
-        Directory.CreateDirectory(Carpeta)
-        Dim ruta = Path.Combine(Carpeta, Guid.NewGuid.ToString("N") & "_" & nombre)
-        If File.Exists(ruta) Then File.Delete(ruta)
-        Return ruta
+        Return Path.Combine(Carpeta, Guid.NewGuid.ToString("N") & "_" & nombre)
     End Function
 
     ''' <summary>FMain shown, connected to db through Seleccionar conexión.</summary>
@@ -111,6 +115,7 @@ Public Module Base
         Public Property Archivo As String = ""
         Public Property Texto As String = ""
         Public ReadOnly Vistos As New List(Of String)
+        Private ReadOnly _visto As New Dictionary(Of Form, Date)
 
         Public Sub New()
             AddHandler _t.Tick, AddressOf Responder
@@ -123,6 +128,10 @@ Public Module Base
                 Dim botones = f.Controls.OfType(Of Button).ToList
                 Select Case f.GetType.Name
                     Case "DialogForm"
+                        ' Mono's file dialog lists the folder on a thread that calls back into the
+                        ' window: it is answered once that is done, as closing it first kills the run.
+                        If Not _visto.ContainsKey(f) Then _visto(f) = Date.Now
+                        If Date.Now < _visto(f).AddMilliseconds(800) Then Continue For
                         If Archivo = "" Then
                             botones.First(Function(b) b.Text = "Cancel").PerformClick()
                         Else
