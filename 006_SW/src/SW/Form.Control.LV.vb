@@ -104,12 +104,13 @@ Namespace SW.Form
                             If props.TryGetValue(i, p) AndAlso p.Ancho > 0 Then
                                 lv.Columns(i).Width = p.Ancho
                             Else
-                                ' Measured here: ListView.AutoResizeColumn gives 0 under Mono.
+                                ' Measured here: ListView.AutoResizeColumn gives 0 under Mono, and Mono draws no
+                                ' rows at all when a column is thousands of pixels wide (capped at 1000).
                                 Dim ancho = WF.TextRenderer.MeasureText(lv.Columns(i).Text, lv.Font).Width
                                 For Each it As WF.ListViewItem In lv.Items
                                     If i < it.SubItems.Count Then ancho = Math.Max(ancho, WF.TextRenderer.MeasureText(it.SubItems(i).Text, If(it.Font, lv.Font)).Width)
                                 Next
-                                lv.Columns(i).Width = Math.Max(ancho + 12, anchoMinimo)
+                                lv.Columns(i).Width = Math.Max(Math.Min(ancho + 12, 1000), anchoMinimo)
                             End If
                         Next
                     End If
