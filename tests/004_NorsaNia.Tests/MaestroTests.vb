@@ -95,4 +95,78 @@ Public Class MaestroTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LaPantallaDeEdicionCreaYModifica()
+        Using b As New Base
+            Dim m = b.Clientes
+            m.Nuevo({"Codigo", "Nombre"}, {"C001", "Uno"})
+            Dim propuesto As String = ""
+            ' The edit screen is modal: a timer fills it in once it is shown, as the user would.
+            Dim rellenar = Sub(nombre As String)
+                               Dim t As New Timer With {.Interval = 100}
+                               AddHandler t.Tick, Sub()
+                                                      Dim fe As FEdicion = m.WinForm_Edicion
+                                                      If fe Is Nothing OrElse Not fe.Visible Then Return
+                                                      t.Stop()
+                                                      propuesto = fe.DimeControl("Codigo").Text
+                                                      fe.DimeControl("Nombre").Text = nombre
+                                                      fe.StrLayout.HayCambios = True
+                                                      fe.StrLayout.PulsarAceptar()
+                                                  End Sub
+                               t.Start()
+                           End Sub
+            Dim id As Integer = -1
+            rellenar("Dos")
+            Assert.Equal(DialogResult.OK, m.WinPantallaNuevo(id))
+            Assert.Equal("C002", propuesto)
+            Assert.Equal("C002", m.DimeCodigo(id))
+            Assert.Equal("Dos", m.DimeNombre(id))
+            rellenar("Uno bis")
+            Dim codigo As String = "C001"
+            Assert.Equal(DialogResult.OK, m.WinPantallaEditar(codigo))
+            Assert.Equal("Uno bis", m.DimeNombre("C001"))
+            Assert.Equal("ana", m.ValorCampo_s("C001", "UsuarioModifica"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportarEImportarXmlSinRepetirCodigos()
+        Using b As New Base
+            Dim m = b.Clientes
+            m.Nuevo({"Codigo", "Nombre"}, {"C001", "Uno"})
+            m.Nuevo({"Codigo", "Nombre"}, {"C002", "Dos"})
+            Dim dt As DataTable = m.DataTable("*", "")
+            dt.TableName = "T_Clientes"
+            Dim archivo As String = IO.Path.GetTempFileName
+            dt.WriteXml(archivo, XmlWriteMode.WriteSchema)
+            Assert.True(m.Borrar("C002"))
+            Assert.Equal(1, m.ImportarXml(archivo))
+            Assert.Equal("Dos", m.DimeNombre("C002"))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM T_Clientes WHERE Codigo='C001'"))
+            Assert.Equal(0, m.ImportarXml(archivo))
+            IO.File.Delete(archivo)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LosGruposFiltranLaLista()
+        Using b As New Base
+            Dim m = b.Clientes
+            m.Nuevo({"Codigo", "Nombre"}, {"C001", "Uno"})
+            m.Nuevo({"Codigo", "Nombre"}, {"C002", "Dos"})
+            m.Grupos.TiposGrupos.Nuevo({"TipoGrupo", "Nombre", "Maestro"}, {"ZONA", "Zona", "Clientes"})
+            m.Grupos.Nuevo({"TipoGrupo", "Grupo", "Nombre", "Orden"}, {"ZONA", "NORTE", "Norte", 1})
+            Assert.Equal(1, m.Grupos.AsignarGrupo("ZONA", "NORTE", {"C002"}))
+            ' A record is in a group once.
+            Assert.Equal(0, m.Grupos.AsignarGrupo("ZONA", "NORTE", {"C002"}))
+            Assert.Equal("1", m.Grupos.DtGrupos("ZONA").Rows(0)("Registros").ToString)
+            Dim f As FMaestro = m.WinForm_Maestro(Nothing, "")
+            Assert.True(f.CargarFormulario())
+            Assert.True(m.WinRellenaLista(f.StrGrid, tipoGrupo:="ZONA", grupo:="NORTE"))
+            Assert.Equal(1, f.StrGrid.DimeDT.Rows.Count)
+            Assert.Equal("C002", f.StrGrid.DimeDT.Rows(0)("Codigo"))
+            f.Dispose()
+        End Using
+    End Sub
+
 End Class
