@@ -163,7 +163,7 @@ namespace DevExpress.XtraTreeList
                 Nodes.Clear(); NextId = 0;
                 if (dataSource == null) return;
                 var list = ListBindingHelper.GetList(dataSource, DataMember) as IList; if (list == null) return;
-                var props = ListBindingHelper.GetListItemProperties(dataSource, DataMember, null);
+                var props = ListBindingHelper.GetListItemProperties(list);
                 if (Columns.Count == 0 && OptionsBehavior.AutoPopulateColumns)
                     foreach (PropertyDescriptor pd in props) if (pd.Name != KeyFieldName && pd.Name != ParentFieldName) Columns.AddVisible(pd.Name);
                 var keyPd = props.Find(KeyFieldName, true); var parentPd = props.Find(ParentFieldName, true);
@@ -366,7 +366,8 @@ namespace DevExpress.XtraTreeList.Columns
         readonly TreeList tree;
         internal TreeListColumnCollection(TreeList t) { tree = t; }
         public TreeListColumn this[int index] => (TreeListColumn)List[index];
-        public TreeListColumn this[string fieldName] => List.Cast<TreeListColumn>().FirstOrDefault(c => string.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase));
+        public TreeListColumn this[string fieldName] => List.Cast<TreeListColumn>().FirstOrDefault(c => string.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
+            ?? List.Cast<TreeListColumn>().FirstOrDefault(c => string.IsNullOrEmpty(c.FieldName) && c.Caption == fieldName); // an unbound column by its caption
         public TreeListColumn ColumnByFieldName(string fieldName) => this[fieldName];
         public TreeListColumn ColumnByName(string name) => List.Cast<TreeListColumn>().FirstOrDefault(c => c.Name == name);
         public TreeListColumn Add() { var c = new TreeListColumn(); Add(c); return c; }
