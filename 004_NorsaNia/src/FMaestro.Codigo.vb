@@ -29,6 +29,20 @@ Partial Public Class FMaestro
         Text = maestro_.DescripcionMaestro
     End Sub
 
+    ''' <summary>
+    ''' Shows the screen inside Contenedor (a tab page or panel of another form), with its own bars;
+    ''' the bars of the other form are not used. With Cargar, the list is filled.
+    ''' </summary>
+    Public Function GeneraControles(Contenedor As Control, Optional BarManagerContenedor As BarManager = Nothing, Optional MenuContenedor As Bar = Nothing,
+                                    Optional EstadoContenedor As Bar = Nothing, Optional Cargar As Boolean = True) As Boolean
+        TopLevel = False
+        FormBorderStyle = FormBorderStyle.None
+        Dock = DockStyle.Fill
+        Contenedor.Controls.Add(Me)
+        Show()
+        Return Not Cargar OrElse _Cargado OrElse CargarFormulario(False)
+    End Function
+
     ''' <summary>Places the panels: the filters on top, the list filling the rest, groups, links and workflows beside it.</summary>
     Private Sub Disponer()
         ClientSize = New Size(900, 600)

@@ -44,7 +44,7 @@ Public Class __Conexion
     Private _listados As __Listados
     Private _eventos As New Dictionary(Of BasesDeDatos, __Eventos)
     Private _sqlPredefinidas As New Dictionary(Of BasesDeDatos, __Maestro)
-    Private _fechas As __Maestro
+    Private _fechas As __Fechas
     Private _gestionCambios As __Maestro
     Private _codigosAlternativos As __CodigosAlternativos
     Private _imagenes As SW.__Imagenes
@@ -220,12 +220,9 @@ Public Class __Conexion
     End Property
 
     ''' <summary>Dates of the calendar (holidays and working days) in UT_Fechas.</summary>
-    Public ReadOnly Property Fechas As __Maestro
+    Public ReadOnly Property Fechas As __Fechas
         Get
-            If _fechas Is Nothing Then
-                _fechas = New __Maestro(Me, "Fechas", __Maestro.Crear_DD("UT_Fechas", "FEC", "IdFecha", "", "Nombre", "UsuarioCrea", "FechaCrea",
-                                        "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observaciones", True, 0), "Fechas", 0, BasesDeDatos.Sistema)
-            End If
+            If _fechas Is Nothing Then _fechas = New __Fechas(Me, BasesDeDatos.Sistema)
             Return _fechas
         End Get
     End Property

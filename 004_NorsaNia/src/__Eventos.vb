@@ -13,6 +13,9 @@ Public Class __Eventos
         CampoOrden = "Orden"
     End Sub
 
+    ''' <summary>The field that holds the event type ("M_" and the master, "Doc_" and the document...).</summary>
+    Public ReadOnly Property CampoTipo As String = "Tipo"
+
     Private Function DtEventos(tipo As String, desencadenador As String) As DataTable
         Return __Consulta.Tabla(Database, "SELECT * FROM " & Tabla & " WHERE Tipo=@p0 AND Desencadenador=@p1 AND FechaAnulacion IS NULL ORDER BY Orden", tipo, desencadenador)
     End Function

@@ -309,13 +309,22 @@ Partial Public Class __Maestro
         Return Borrar_C(Condicion(Id))
     End Function
 
+    ''' <summary>Raised before a delete; setting Cancelar keeps the records.</summary>
+    Public Event BorrarAntes(CondicionUnica As String, ByRef Cancelar As Boolean)
+
+    ''' <summary>The table deletes act on when it is not the master's own (empty: Tabla).</summary>
+    Public Property TablaBorrado As String = ""
+
     ''' <summary>Deletes the records that meet the condition. True when any was deleted.</summary>
     Public Overridable Function Borrar_C(CondicionUnica As String) As Boolean
         If Not TienePermiso(Acciones.Borrar) Then Return False
         If String.IsNullOrWhiteSpace(CondicionUnica) Then Throw New Exception("Borrar: condición vacía en " & NombreMaestro)
+        Dim cancelar As Boolean = False
+        RaiseEvent BorrarAntes(CondicionUnica, cancelar)
+        If cancelar Then Return False
         Dim dr As DataRow = DataRow_C(CondicionUnica, False)
         If Eventos IsNot Nothing AndAlso Eventos.ExistenEventos(TipoEvento, "BorrarAntes") Then Eventos.EjecutarEvento(TipoEvento, "BorrarAntes", dr)
-        Dim n As Integer = Database.EjecutarSql("DELETE FROM " & Tabla & " WHERE " & CondicionUnica, False)
+        Dim n As Integer = Database.EjecutarSql("DELETE FROM " & If(TablaBorrado <> "", TablaBorrado, Tabla) & " WHERE " & CondicionUnica, False)
         If n <= 0 Then Return False
         BorrarCaches()
         RegistrarLog("Borrar", CondicionUnica, "")
