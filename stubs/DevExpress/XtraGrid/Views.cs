@@ -211,12 +211,14 @@ namespace DevExpress.XtraGrid.Views.Base
             {
                 Hook(gc.Grid);
                 object ds = gc.DataSource; string member = gc.DataMember;
-                OwnView = null; sourceList = null;
+                OwnView = null; sourceList = null; baseFilter = null;
                 object bindTo = ds;
                 if (ds != null)
                 {
-                    var list = ListBindingHelper.GetList(ds, member);
-                    if (list is DataView dv) { OwnView = new DataView(dv.Table, dv.RowFilter, dv.Sort, dv.RowStateFilter); bindTo = OwnView; }
+                    // A member the source doesn't hold (a DataView left with DataMember "Table") binds the source itself.
+                    object list; try { list = ListBindingHelper.GetList(ds, member); } catch (ArgumentException) { list = ListBindingHelper.GetList(ds); }
+                    // The view's own RowFilter stays in force under the grid's filters.
+                    if (list is DataView dv) { OwnView = new DataView(dv.Table, dv.RowFilter, dv.Sort, dv.RowStateFilter); baseFilter = dv.RowFilter; bindTo = OwnView; }
                     else if (list is IList il) { sourceList = il; bindTo = il; }
                     else if (list is IEnumerable en) { var al = new ArrayList(); foreach (var o in en) al.Add(o); sourceList = al; bindTo = al; }
                 }
@@ -513,10 +515,12 @@ namespace DevExpress.XtraGrid.Views.Base
         internal void FilterChanged() { ApplyFilterAndSort(); ColumnFilterChanged?.Invoke(this, EventArgs.Empty); }
 
         /// <summary>Puts the filters (ActiveFilterString, column filters, find text) and the sort order into the row list.</summary>
+        string baseFilter;
         internal void ApplyFilterAndSort()
         {
             if (OwnView == null) return;
             var parts = new List<string>();
+            if (!string.IsNullOrEmpty(baseFilter)) parts.Add("(" + baseFilter + ")");
             if (ActiveFilterEnabled && activeFilter.Trim() != "") parts.Add("(" + Criteria.ToRowFilter(activeFilter) + ")");
             foreach (GridColumn c in Columns) if (!string.IsNullOrEmpty(c.FilterInfo.FilterString)) parts.Add("(" + Criteria.ToRowFilter(c.FilterInfo.FilterString) + ")");
             if (findText.Trim() != "")

@@ -144,7 +144,7 @@ namespace DevExpress.XtraPrinting
                     while (next < rows.Count && y + h <= e.MarginBounds.Bottom)
                     {
                         for (int c = 0; c < rows[next].Length; c++)
-                            e.Graphics.DrawString(rows[next][c], f, Brushes.Black, new RectangleF(e.MarginBounds.Left + c * w, y, w - 2, h));
+                            TextoGdi.DrawString(e.Graphics, rows[next][c], f, Brushes.Black, new RectangleF(e.MarginBounds.Left + c * w, y, w - 2, h), null);
                         y += h; next++;
                     }
                     e.HasMorePages = next < rows.Count;
