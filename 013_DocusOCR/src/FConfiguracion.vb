@@ -134,7 +134,7 @@ Public Class FConfiguracion
             Dim cs As String = "Server=" & TServidor.Text
             cs = cs & ";Database=" & TBaseDatos.Text
 
-            Dim db As SW.DatabaseHandle
+            Dim db As SW.__DB
             ' An empty user means Windows authentication, as the label beside the field says.
             If TUsuario.Text <> "" Then
                 cs = cs & ";User=" & TUsuario.Text
@@ -153,7 +153,7 @@ Public Class FConfiguracion
                 cs = cs & ";Integrated Security=SSPI;"
             End If
 
-            db = New SW.DatabaseHandle(SL.DatabaseAccess.TiposConexion.SqlServer, cs, "Test", Nothing, "", "", 45, "")
+            db = New SW.__DB(SL.__DB.TiposConexion.SqlServer, cs, "Test", Nothing, "", "", 45, "")
 
             If db.Conectar Then
                 LConexion.Text = "Conexión correcta"

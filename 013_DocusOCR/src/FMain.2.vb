@@ -200,7 +200,7 @@ Partial Public Class FMain
             End If
             'Miramos si esta por debajo de la correspondencia que hay que ver
             If TipIva <> "" Then
-                TipIva = NaxConnection.DB_CalculaCorrespondenciaTipIva(_nexusSession.StrDb, TipIva, dFechaDoc)
+                TipIva = CnxNax.DB_CalculaCorrespondenciaTipIva(_nexusSession.StrDb, TipIva, dFechaDoc)
             End If
 
             ' The label shows the header type after correspondence. An empty type clears the label
@@ -216,7 +216,7 @@ Partial Public Class FMain
                     ' above, so this does not change it. A cell is written only when its mapped
                     ' type differs.
                     TipIva = StrGrLineas.Texto(_ColTipIva, i)
-                    Dim sTipIvaNuevo As String = NaxConnection.DB_CalculaCorrespondenciaTipIva(_nexusSession.StrDb, TipIva, dFechaDoc)
+                    Dim sTipIvaNuevo As String = CnxNax.DB_CalculaCorrespondenciaTipIva(_nexusSession.StrDb, TipIva, dFechaDoc)
                     If sTipIvaNuevo <> TipIva Then
                         StrGrLineas.StrGr.Item(_ColTipIva, i).Value = sTipIvaNuevo 'Se lo asignamos
                     End If

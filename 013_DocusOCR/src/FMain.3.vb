@@ -87,7 +87,7 @@ Partial Public Class FMain
             ' so changes to the connection settings read above only take effect on the first
             ' connection.
             If _nexusSession Is Nothing Then
-                _nexusSession = New A3Session(VersionA3, Servidor, BaseDatosSistema, Usuario, Password, SolicitarPassword, Empresa, EsContable, CampoArtDefecto, PedirDescripcionArticuloCero, ReferenciaProveedor, ForzarEjercicio)
+                _nexusSession = New __NE(VersionA3, Servidor, BaseDatosSistema, Usuario, Password, SolicitarPassword, Empresa, EsContable, CampoArtDefecto, PedirDescripcionArticuloCero, ReferenciaProveedor, ForzarEjercicio)
             End If
 
             If _nexusSession.ConectarSistema(False) Then
@@ -311,9 +311,9 @@ Partial Public Class FMain
                 ReDim Preserve KeysPersonalizadas_Nombre(5 - 1)
                 ReDim Preserve KeysPersonalizadas_Valor(5 - 1)
 
-                If DorraLor.Text <> "" Then
+                If TGenericoCif.Text <> "" Then
                     KeysPersonalizadas_Nombre(1) = "NIFPRO"
-                    KeysPersonalizadas_Valor(1) = DorraLor.Text
+                    KeysPersonalizadas_Valor(1) = TGenericoCif.Text
                 End If
                 If TGenericoNombre.Text <> "" Then
                     KeysPersonalizadas_Nombre(2) = "NOMPRO"
@@ -359,7 +359,7 @@ Partial Public Class FMain
                 TFecha.Text = ""
 
                 PanelGenerico.Visible = False
-                DorraLor.Text = ""
+                TGenericoCif.Text = ""
                 TGenericoNombre.Text = ""
                 TGenericoCodPostal.Text = ""
 
@@ -437,7 +437,7 @@ Partial Public Class FMain
                     If Not _nexusSession Is Nothing Then
                         Select Case CType(sender, System.Windows.Forms.TextBox).Name
                             Case "TProveedor"
-                                Dim val As String = NaxConnection.DB_SeleccionarProveedor(_nexusSession.StrDb, TProveedor.Text, False)
+                                Dim val As String = CnxNax.DB_SeleccionarProveedor(_nexusSession.StrDb, TProveedor.Text, False)
                                 If val <> "" Then TProveedor.Text = val
                             Case "TFecha"
                                 Call SW.Util.MostrarCalendario(TFecha, "")

@@ -66,7 +66,7 @@ Partial Public Class FMain
 						Else
 							Fecha = Now
 						End If
-						TipIva = PelvoTra.NaxConnection.DB_CalculaCorrespondenciaTipIva(_nexusSession.StrDb, TipIva, Fecha)
+						TipIva = PelvoTra.CnxNax.DB_CalculaCorrespondenciaTipIva(_nexusSession.StrDb, TipIva, Fecha)
 					Else
 						' NO HAY DATOS ESPECIFICOS DEL PROVEEDOR
 					End If
@@ -265,7 +265,7 @@ Partial Public Class FMain
 						Case _ColTipIva
 							' TIPO DE I.V.A. A APLICAR
 							Dim TipIva As String
-							TipIva = PelvoTra.NaxConnection.DB_SeleccionarTipIva(_nexusSession.StrDb, "", False)
+							TipIva = PelvoTra.CnxNax.DB_SeleccionarTipIva(_nexusSession.StrDb, "", False)
 							If TipIva <> "" Then StrGrLineas.StrGr.CurrentCell.Value = TipIva
 						Case _ColDto1, _ColDto2, _ColDto3, _ColDto4
 							' DESCUENTO

@@ -11,7 +11,7 @@ Partial Public Class FMain
     ''' <summary>
     ''' Starts as Nothing until a session is assigned.
     ''' </summary>
-    Private _nexusSession As A3Session
+    Private _nexusSession As __NE
     ''' <summary>
     ''' Starts as False until assigned.
     ''' </summary>

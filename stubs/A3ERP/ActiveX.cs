@@ -106,7 +106,7 @@ namespace a3ERPActiveX
 
     /// <summary>The link: A3's companies and the one that the other objects work in.</summary>
     [ProgId("a3ERPActiveX.Enlace")]
-    public class Enlace
+    public partial class Enlace
     {
         /// <summary>Opens A3's system database; throws when it can't be reached.</summary>
         public bool Iniciar()
@@ -143,9 +143,9 @@ namespace a3ERPActiveX
         }
     }
 
-    /// <summary>A record of a master (Clientes, Proveedores, Articulos) of the selected company.</summary>
+    /// <summary>A record of a master (Clientes, Proveedores, Articulos, Cuentas) of the selected company.</summary>
     [ProgId("a3ERPActiveX.Maestro")]
-    public class Maestro
+    public partial class Maestro
     {
         string _tabla, _clave;
         HashSet<string> _columnas;
@@ -159,6 +159,7 @@ namespace a3ERPActiveX
                 case "CLIENTES": _tabla = "CLIENTES"; _clave = "CODCLI"; break;
                 case "PROVEEDORES": _tabla = "PROVEED"; _clave = "CODPRO"; break;
                 case "ARTICULOS": _tabla = "ARTICULO"; _clave = "CODART"; break;
+                case "CUENTAS": _tabla = "CUENTAS"; _clave = "CUENTA"; break;
                 default: throw new COMException("Maestro desconocido: " + nombre);
             }
             using (var c = A3.AbrirEmpresa()) _columnas = A3.Columnas(c, _tabla);
@@ -386,7 +387,7 @@ namespace a3ERPActiveX
             {
                 ["IDCARTERA"] = A3.SiguienteId(c, tr, "CARTERA", "IDCARTERA"), ["PROCEDE"] = Compra ? "FC" : "FV", ["PROCEDEID"] = Id,
                 ["COBPAG"] = Compra ? "P" : "C", ["CODTERCERO"] = Campo(Compra ? "CODPRO" : "CODCLI"), ["FECHA"] = Fecha,
-                ["IMPORTE"] = Total, ["DOCPAG"] = Campo("DOCPAG"), ["CODBAN"] = Campo("CODBAN")
+                ["IMPORTE"] = Total, ["DOCPAG"] = Campo("DOCPAG"), ["CODBAN"] = Campo("CODBAN"), ["RECIBIR"] = Cartera.Remesable(c, tr, Campo("DOCPAG"))
             });
         }
     }
@@ -402,7 +403,7 @@ namespace a3ERPActiveX
 
     /// <summary>Payments of the portfolio.</summary>
     [ProgId("a3ERPActiveX.Cartera")]
-    public class Cartera
+    public partial class Cartera
     {
         /// <summary>Marks the pending entry of a posted invoice (procede FC/FV) paid on fecha; its id, 0 when there is none.</summary>
         public long Pagar(string procede, long idDocumento, DateTime fecha, string centroCoste)
