@@ -119,8 +119,8 @@ Partial Public Class CnxNax
                                            "AND (FECINI IS NULL OR FECINI<=@p3) AND DESDEUNI<=@p4 ORDER BY FECINI DESC, DESDEUNI DESC", tarifa, codArt, moneda, fecha.Date, Math.Abs(cantidad))
         If dt.Rows.Count = 0 Then Return Valor(db, "SELECT PRCCOMPRA FROM ARTICULO WHERE CODART=@p0", codArt).A_Double
         Dim r As DataRow = dt.Rows(0)
-        dto1 = r(1).A_Double : dto2 = r(2).A_Double : dto3 = r(3).A_Double : dto4 = r(4).A_Double
-        Return r(0).A_Double
+        dto1 = db.A_Double(r(1)) : dto2 = db.A_Double(r(2)) : dto3 = db.A_Double(r(3)) : dto4 = db.A_Double(r(4))
+        Return db.A_Double(r(0))
     End Function
 
     ''' <summary>

@@ -20,6 +20,9 @@ Public Class FExpedicion
         Controls.Add(LV)
         Controls.Add(TLector)
         Controls.Add(LInfo)
+        Dim BCerrar As New Button With {.Text = "Cerrar", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.Cancel}
+        Controls.Add(BCerrar)
+        CancelButton = BCerrar
         AddHandler TLector.KeyDown, Sub(s, e)
                                         If e.KeyCode <> Keys.Enter Then Return
                                         e.SuppressKeyPress = True
@@ -37,7 +40,7 @@ Public Class FExpedicion
         Dim r As DataRow = dt.Rows(0)
         Dim clave As String = r("SERIE").ToString & "/" & r("NUMDOC").ToString
         If LV.Items.ContainsKey(clave) Then LInfo.Text = "Ya leído: " & clave : Return False
-        LV.Items.Add(New ListViewItem({clave, Format(r("FECHA"), "dd/MM/yyyy"), r("CODCLI").ToString, r("NOMCLI").ToString, Format(r("TOTDOC").A_Double, "#,##0.00")}) With {.Name = clave})
+        LV.Items.Add(New ListViewItem({clave, Format(r("FECHA"), "dd/MM/yyyy"), r("CODCLI").ToString, r("NOMCLI").ToString, Format(_db.A_Double(r("TOTDOC")), "0.00")}) With {.Name = clave})
         LInfo.Text = LV.Items.Count & " albaranes, " & Format(LV.Items.Cast(Of ListViewItem).Sum(Function(i) i.SubItems(4).Text.A_Double), "#,##0.00")
         Return True
     End Function

@@ -6,7 +6,7 @@ Public Class FImportarPegado
     Inherits Form
 
     Private ReadOnly _importar As Func(Of DataTable, List(Of String), Integer)
-    Public ReadOnly TDatos As New TextBox With {.Multiline = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Both, .WordWrap = False, .AcceptsTab = True}
+    Public ReadOnly TDatos As New TextBox With {.Multiline = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Both, .WordWrap = False, .AcceptsTab = True, .AcceptsReturn = True}
     Public ReadOnly LErrores As New ListBox With {.Dock = DockStyle.Bottom, .Height = 120}
     Public ReadOnly LInfo As New ToolStripLabel
 

@@ -23,7 +23,7 @@ Public Class FormStrCartera
         Dim barra As New ToolStrip
         barra.Items.AddRange({BPendientes, New ToolStripButton("Actualizar", Nothing, Sub() Rellenar()), New ToolStripSeparator,
                               New ToolStripButton("Ver efecto", Nothing, Sub() VerEfecto()), New ToolStripButton("Ver factura", Nothing, Sub() VerFactura()),
-                              New ToolStripButton("Agrupar", Nothing, Sub() Agrupar()), New ToolStripSeparator, LInfo})
+                              New ToolStripButton("Agrupar", Nothing, Sub() Agrupar()), New ToolStripButton("Cerrar", Nothing, Sub() Close()), New ToolStripSeparator, LInfo})
         Controls.Add(Gr)
         Controls.Add(barra)
         AddHandler BPendientes.CheckedChanged, Sub() Rellenar()
@@ -39,7 +39,7 @@ Public Class FormStrCartera
         If BPendientes.Checked Then sql &= " AND C.PAGADO='F' AND C.PADREAGRU IS NULL"
         Dim dt As DataTable = _db.DataTable(sql & " ORDER BY C.FECHA, C.IDCARTERA")
         Gr.DataSource = dt
-        LInfo.Text = If(dt Is Nothing, "", dt.Rows.Count & " efectos, " & Format(dt.AsEnumerable.Sum(Function(r) r("IMPORTE").A_Double), "#,##0.00"))
+        LInfo.Text = If(dt Is Nothing, "", dt.Rows.Count & " efectos, " & Format(dt.AsEnumerable.Sum(Function(r) _db.A_Double(r("IMPORTE"))), "#,##0.00"))
     End Sub
 
     Private Function Elegidos() As List(Of DataRow)
@@ -48,18 +48,18 @@ Public Class FormStrCartera
 
     Private Sub VerEfecto()
         If Gr.CurrentRow Is Nothing Then Return
-        _nax.CarteraNexusEditar(Gr.CurrentRow.Cells("IDCARTERA").Value.A_Decimal)
+        _nax.CarteraNexusEditar(_db.A_Decimal(Gr.CurrentRow.Cells("IDCARTERA").Value))
     End Sub
 
     Private Sub VerFactura()
         If Gr.CurrentRow Is Nothing Then Return
         Dim procede As String = Gr.CurrentRow.Cells("PROCEDE").Value.ToString
-        If procede = "FC" OrElse procede = "FV" Then _nax.FraNexusEditar(Gr.CurrentRow.Cells("PROCEDEID").Value.A_Long, procede = "FC")
+        If procede = "FC" OrElse procede = "FV" Then _nax.FraNexusEditar(_db.A_Long(Gr.CurrentRow.Cells("PROCEDEID").Value), procede = "FC")
     End Sub
 
     Private Sub Agrupar()
         Try
-            Dim ids() As Long = Elegidos().Select(Function(r) r("IDCARTERA").ToString.A_Long).ToArray
+            Dim ids() As Long = Elegidos().Select(Function(r) _db.A_Long(r("IDCARTERA"))).ToArray
             Dim id As Long = _nax.CarteraAgrupar(ids, Today)
             Rellenar()
             Util.DarMensaje("Agrupados " & ids.Length & " efectos en el efecto " & id)

@@ -6,8 +6,11 @@ Partial Public Class __NE
 
     ''' <summary>The currency of the purchase prices looked up in the tariffs.</summary>
     Public GEN_Moneda As String = "EURO"
-    ''' <summary>Whether a change of units looks the line's purchase price up again (prices by quantity).</summary>
-    Public GEN_BuscarPrecioCompraAlCambiarUnidades As Boolean = True
+    ''' <summary>
+    ''' Whether a change of units looks the line's purchase price up again (prices by quantity); off,
+    ''' so that the price worked out from a typed total stands.
+    ''' </summary>
+    Public GEN_BuscarPrecioCompraAlCambiarUnidades As Boolean = False
     ''' <summary>The discounts that a line offers (A3's lines hold four).</summary>
     Public NumeroDescuentos As Integer = 4
 

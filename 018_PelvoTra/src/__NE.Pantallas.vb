@@ -62,7 +62,7 @@ Partial Public Class __NE
         Dim n As Integer = 0
         For Each r As DataRow In dt.Rows
             Try
-                StrNax.CarteraNuevo(r("COBPAG").ToString.ToUpper, r("CODTERCERO").ToString, CDate(r("FECHA")), r("IMPORTE").A_Double,
+                StrNax.CarteraNuevo(r("COBPAG").ToString.ToUpper, r("CODTERCERO").ToString, CDate(r("FECHA")), r("IMPORTE").ToString.A_Double,
                                     If(dt.Columns.Contains("DOCPAG"), r("DOCPAG").ToString, ""), If(dt.Columns.Contains("CODBAN"), r("CODBAN").ToString, ""))
                 n += 1
             Catch ex As Exception

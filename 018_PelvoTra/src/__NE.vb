@@ -89,7 +89,7 @@ Partial Public Class __NE
     End Sub
 
     ''' <summary>
-    ''' Looks the supplier up by its code (esCodigo) or else by what dato may be: tax id, name,
+    ''' Looks the supplier up by its code (esCodigo) or else by what dato may be: code, tax id, name,
     ''' phone, fax, web or e-mail. Returns how many match; the first one fills the rest.
     ''' </summary>
     Public Function DimeProveedor(dato As String, ByRef codPro As String, ByRef nomPro As String, ByRef tipIva As String, ByRef formaPago As String,
@@ -107,7 +107,7 @@ Partial Public Class __NE
         If tabla Is Nothing Then Return 0
         Dim buscado As String = If(dato, "").Trim.ToUpper
         If buscado = "" Then Return 0
-        Dim columnas() As String = If(esCodigo, {"COD" & sufijo}, {"NIF" & sufijo, "NOM" & sufijo, "TEL" & sufijo, "FAX" & sufijo, "WEB", "EMAIL"})
+        Dim columnas() As String = If(esCodigo, {"COD" & sufijo}, {"COD" & sufijo, "NIF" & sufijo, "NOM" & sufijo, "TEL" & sufijo, "FAX" & sufijo, "WEB", "EMAIL"})
         Dim filas = tabla.Rows.Cast(Of DataRow).Where(Function(r) columnas.Any(Function(c) r(c).ToString.Trim.ToUpper = buscado)).ToList
         If filas.Count = 0 Then Return 0
         Dim f As DataRow = filas(0)

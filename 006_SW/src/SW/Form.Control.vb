@@ -194,7 +194,7 @@ Namespace SW.Form
             ''' <summary>
             ''' Reads the box as a date, completing what is missing from today ("5" is day 5 of
             ''' this month, "5/3" day 5 of March; with forzarEjercicio the year is always this
-            ''' one). The date goes to the label and the box is marked pink when it is no date;
+            ''' one). The date goes to the label and the box turns green, or salmon when it is no date;
             ''' with permitirVacio an empty box is valid.
             ''' </summary>
             Public Shared Function ValidarFecha(caja As WF.Control, etiqueta As WF.Control, Optional forzarEjercicio As Boolean = False, Optional permitirVacio As Boolean = False) As Boolean
@@ -206,7 +206,7 @@ Namespace SW.Form
                     If etiqueta IsNot Nothing Then etiqueta.Text = ""
                     Return True
                 End If
-                caja.BackColor = If(ok, Color.FromKnownColor(KnownColor.Window), Color.MistyRose)
+                caja.BackColor = If(ok, Color.LightGreen, Color.LightSalmon)
                 If etiqueta IsNot Nothing Then etiqueta.Text = If(ok, f.ToString("d"), "")
                 Return ok
             End Function

@@ -15,6 +15,17 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' Mono's settings file writes a setting that still holds its default as an empty value, so
+        ''' each one is set to what it holds before saving.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each p As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(p.Name) = Me(p.Name)
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
         Public Property Version() As String
             Get
