@@ -4,8 +4,10 @@
 ''' </summary>
 Public Class FAcceso
 
+    Private ReadOnly _programa As Reflection.AssemblyName = If(Reflection.Assembly.GetEntryAssembly(), Reflection.Assembly.GetExecutingAssembly()).GetName()
+
     Private Sub FAcceso_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        LPrograma.Text = Application.ProductName & " " & Application.ProductVersion
+        LPrograma.Text = _programa.Name & " " & _programa.Version.ToString
         LEquipo.Text = Environment.MachineName
         Comprobar()
     End Sub
@@ -17,7 +19,7 @@ Public Class FAcceso
     Private Sub Comprobar()
         Try
             Dim NumLicencias As Integer
-            Dim Registrado As Boolean = ClRegistro.EstaRegistradoEquipo(Application.ProductName, New Version(Application.ProductVersion).Major, Nothing, NumLicencias, 0, "")
+            Dim Registrado As Boolean = ClRegistro.EstaRegistradoEquipo(_programa.Name, _programa.Version.Major, Nothing, NumLicencias, 0, "")
             LProducto.Text = If(Registrado AndAlso NumLicencias > 0, "PRO", "DEMO")
             LLicencias.Text = If(Registrado, "Licencias en este equipo: " & NumLicencias, "Este equipo no está registrado: el programa funciona en modo DEMO.")
         Catch ex As Exception
