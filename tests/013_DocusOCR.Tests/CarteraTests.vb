@@ -51,4 +51,26 @@ Public Class CarteraTests
         Assert.Equal({"1 FC 100 104 3", "2 FC 100 52 3", "3 AG 100 156 "}, Filas("SELECT IDCARTERA, PROCEDE, CODTERCERO, IMPORTE, PADREAGRU FROM CARTERA ORDER BY IDCARTERA"))
     End Sub
 
+    <Fact>
+    Public Sub AsientoDeLiquidacionDelIva()
+        Documento("100", "15/03/2024", "FH-1", "104")
+        Ejecutar("INSERT INTO CABEFACV (IDFACV, SERIE, NUMDOC, FECHA, CODCLI, BASE, TOTIVA, TOTDOC) VALUES (1, '1', 1, '20240320', '1', 300, 30, 330)")
+        ' The period asked, from and to, in the date window.
+        Dim fechas As New Queue(Of String)({"01/01/2024", "31/03/2024"})
+        Dim t As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim v = Ventana("FrmPreguntarFecha")
+                               If v Is Nothing OrElse fechas.Count = 0 OrElse v.Tag IsNot Nothing Then Return
+                               v.Tag = "visto"
+                               v.Controls.Find("TFecha", True)(0).Text = fechas.Dequeue
+                               Pulsar(v.Controls.Find("BAceptar", True)(0))
+                           End Sub
+        t.Start()
+        Opcion("AsientoDeLiquidacionMenuItem").PerformClick()
+        t.Stop()
+
+        Assert.Equal({"1 31/03/2024 477 30 0", "2 31/03/2024 472 0 4", "3 31/03/2024 4750 0 26"}, Filas("SELECT LINEA, FECHA, CUENTA, DEBE, HABER FROM ASIENTOS ORDER BY LINEA"))
+        Assert.NotNull(Ventana("A3ERP - Asiento 1"))
+    End Sub
+
 End Class
