@@ -74,7 +74,7 @@ Partial Public Class __Identificacion
 
     ''' <summary>
     ''' Reads the user of d from its table. With a password (or a domain) the user is authenticated
-    ''' against it; a user given without password is taken as signed in by the program.
+    ''' against it; a user given without password is taken as signed in by the program; user {Preguntar} is asked for.
     ''' </summary>
     Public Sub New(dbSistema As SW.__DB, d As EvdebexIdentificacion__OLD, Optional config As StrConfig.__Config = Nothing)
         _db = dbSistema
@@ -87,6 +87,8 @@ Partial Public Class __Identificacion
             Else
                 Autenticar(d.Usuario, d.Password, d.Dominio)
             End If
+        ElseIf d.Usuario = "{Preguntar}" Then
+            WinAutenticar()
         End If
     End Sub
 

@@ -37,8 +37,8 @@ public partial class Form1
         InitializeComponent();
         InitSkinGallery();
 
-        var dbLegacy = new SW.__DB(SL.__DB.TiposConexion.SQL, "Server=.;Database=MELNOVAN;User=sa;Password=<password>", "MELNOVAN");
-        var dbAuth = new SW.__DB(SL.__DB.TiposConexion.SQL, "Server=.;Database=StrTrazabilidad;User=sa;Password=<password>", "StrTrazabilidad");
+        var dbLegacy = new SW.__DB(SL.__DB.TiposConexion.SqlServer, System.Configuration.ConfigurationManager.ConnectionStrings["MELNOVAN"].ConnectionString, "MELNOVAN");
+        var dbAuth = new SW.__DB(SL.__DB.TiposConexion.SqlServer, System.Configuration.ConfigurationManager.ConnectionStrings["StrTrazabilidad"].ConnectionString, "StrTrazabilidad");
 
         var identityEvdebex = new __Identificacion.EvdebexIdentificacion__OLD
         {
@@ -66,39 +66,39 @@ public partial class Form1
         var familiasEstructura = __Maestro.Crear_DD("TB_FAMILIAS", "F", "", "CODIGO", "NOMBRE", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica",
                                                 "UsuarioAnulacion", "FechaAnulacion", "Observacion", true, 3);
 
-        _Familias = new __Maestro(_Cnx, "Familias", familiasEstructura, "FAMILIAS", 300, NorsaNia.__Conexion.BasesDeDatos.BsDatos_principal);
+        _Familias = new __Maestro(_Cnx, "Familias", familiasEstructura, "FAMILIAS", 300, NorsaNia.__Conexion.BasesDeDatos.Principal);
 
         var tercerosEstructura = __Maestro.Crear_DD("TB_TERCEROS", "T", "", "COD_TERCERO", "NOMBRE", "Usuario_Alta", "Fecha_Alta", "UsuarioModifica", "FechaModifica",
                                                     "UsuarioAnulacion", "FechaAnulacion", "Observaciones", true, 12);
 
-        _Terceros = new __Maestro(_Cnx, "Terceros", tercerosEstructura, "Terceros", 300, NorsaNia.__Conexion.BasesDeDatos.BsDatos_principal);
+        _Terceros = new __Maestro(_Cnx, "Terceros", tercerosEstructura, "Terceros", 300, NorsaNia.__Conexion.BasesDeDatos.Principal);
 
         var tiposTerEstructura = __Maestro.Crear_DD("TB_TIPOS_TERCERO", "TT", "", "COD_TIPO_TERCERO", "DS_TIPO", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica",
                                                 "UsuarioAnulacion", "FechaAnulacion", "Observaciones", true, 2);
 
-        _TiposTerceros = new __Maestro(_Cnx, "TiposTerceros", tiposTerEstructura, "Tipos de terceros", 300, NorsaNia.__Conexion.BasesDeDatos.BsDatos_principal);
+        _TiposTerceros = new __Maestro(_Cnx, "TiposTerceros", tiposTerEstructura, "Tipos de terceros", 300, NorsaNia.__Conexion.BasesDeDatos.Principal);
 
         var centrosEstructura = __Maestro.Crear_DD("TB_CENTROS", "TC", "", "COD_TIPO,COD_TERCERO,COD_CENTRO", "NOMBRE", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica",
                                                 "UsuarioAnulacion", "FechaAnulacion", "Observaciones", true, 8);
 
-        _Centros = new __Maestro(_Cnx, "Centros", centrosEstructura, "Centros", 8, NorsaNia.__Conexion.BasesDeDatos.BsDatos_principal);
+        _Centros = new __Maestro(_Cnx, "Centros", centrosEstructura, "Centros", 8, NorsaNia.__Conexion.BasesDeDatos.Principal);
 
         var artEstructura = __Maestro.Crear_DD("ARTICULOS", "A", "", "COD_ARTICULO", "NOMBRE", "USUARIO_CREA", "FECHA_CREA", "UsuarioModifica", "FechaModifica",
                                            "UsuarioAnulacion", "FechaAnulacion", "Observacion", true, 0);
 
-        _Articulos = new __Maestro(_Cnx, "Articulos", artEstructura, "Artículos", 300, NorsaNia.__Conexion.BasesDeDatos.BsDatos_principal);
+        _Articulos = new __Maestro(_Cnx, "Articulos", artEstructura, "Artículos", 300, NorsaNia.__Conexion.BasesDeDatos.Principal);
 
         var depoCabClave = __Maestro.Crear_DD("TB_DEPO_CAB", "DC", "", "COD_DEPO", "", "Usuario", "Fecha_Crea", "", "", "", "", "Observacion", true, 22);
         var depoCabEst = __Documento.Crear_DCab("FECHA",
                                                 _TiposTerceros, "TIPO_TERCERO", _Terceros, "COD_TERCERO", _Centros, "COD_CENTRO", "REF_TERCERO",
-                                                "EMPRESA", "DELEGACION", "EJERCICIO", "SERIE", "NUMERO", "STR", "1", "DE", "");
+                                                "EMPRESA", "DELEGACION", "EJERCICIO", "SERIE", "NUMERO", "STR", "1", "DE");
 
         var depoLinCampos = "NUM_LINEA,UDS,KGS,COD_ARTICULO,CONCEPTO,DESCRIPCION,ENVASE,NUM_BULTOS,PRECIO,DIVISA,VALOR_DIV,VALOR_EUR,UBICACION,ESTADO,DUA,CODIGO_ADUANA,BRUTO_LIN,TARA_LIN,OBSERVACION,USUARIO,FECHA_CREA";
         var depoLinEst = __Documento.__Lineas.Crear_DLin("TB_DEPO_LIN", "DCL", "", "COD_DEPO,NUM_LINEA", "", "COD_DEPO", "NUM_LINEA",
                                                         "NUM_LINEA", "COD_ARTICULO", _Articulos, "CONCEPTO", "DESCRIPCION", "", "PRECIO", "VALOR_DIV",
                                                         "", "", "", "", "", "", "", depoLinCampos, "", "UDS", "KGS", "TIPO_PRECIO", "OBSERVACION");
 
-        _DepoCli = new __Documento(_Cnx, NorsaNia.__Documento.TiposDoc.Entrada, "Deposito", depoCabClave, depoCabEst, depoLinEst, "Depósito de clientes");
+        _DepoCli = new __Documento(_Cnx, NorsaNia.__Documento.TiposDoc.DepositoCli, "Deposito", depoCabClave, depoCabEst, depoLinEst, "Depósito de clientes");
 
         DorraLor.__Vinculos.ComprobarEstructura(dbLegacy, "UT_Vinculos");
     }
