@@ -22,6 +22,7 @@ Public Class Base
         SW.Util.lanzarExcepcion = True
         Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
         Dim bin = AppDomain.CurrentDomain.BaseDirectory
+        Directory.CreateDirectory(Path.Combine(bin, "Images")) ' the program's icon folder, as its build makes it
         Dim raiz = Path.GetFullPath(Path.Combine(bin, "..", "..", "..", ".."))
         Dim sistema = Path.Combine(raiz, "027_StrTrazabilidad", "src", "Sql"), propio = Path.Combine(raiz, "024_ValroLio", "src", "Sql")
         For Each f In {"ValroLio.db", "Advanced.db"}
@@ -95,7 +96,99 @@ Public Class Base
                                       empleado, terminal, tipoMov, Adv.SQL.A_Fecha(fecha), hora), False)
     End Sub
 
+    ''' <summary>A terminal of the access-control system, in the program's terminals master too.</summary>
+    Public Sub Terminal(terminal As Integer, estructura As String)
+        Fichajes.Terminales.Nuevo({"Terminal", "Descripcion", "Estructura"}, {terminal, "Terminal " & terminal, estructura})
+        Adv.EjecutarSql("INSERT INTO Terminal (Terminal, Descripcion) VALUES (" & terminal & ", 'Terminal " & terminal & "')", False)
+    End Sub
+
+#Region "Windows"
+    Private ReadOnly _respuestas As New Queue(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly _respondidas As New HashSet(Of Form)
+    Private _escuchando As Boolean
+    ''' <summary>The texts of the messages answered, in order.</summary>
+    Public ReadOnly Mensajes As New List(Of String)
+
+    ''' <summary>
+    ''' Answers, in turn, the windows that the code opens modally: each answer acts on the next
+    ''' window of its type that shows (while ShowDialog waits).
+    ''' </summary>
+    Public Sub Responder(Of T As Form)(accion As Action(Of T))
+        _respuestas.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) accion(CType(f, T))))
+        If Not _escuchando Then AddHandler Application.Idle, AddressOf AlEsperar : _escuchando = True
+    End Sub
+
+    ''' <summary>Answers the next message box (DarMensaje) with a button, keeping its text.</summary>
+    Public Sub Aceptar(Optional boton As DialogResult = DialogResult.OK)
+        Responder(Of DevExpress.XtraEditors.XtraMessageBoxForm)(Sub(f)
+                                                                   Mensajes.Add(f.Controls.OfType(Of Label).First.Text)
+                                                                   f.DialogResult = boton
+                                                               End Sub)
+    End Sub
+
+    ''' <summary>Answers the next date range window with these dates and its Aceptar button.</summary>
+    Public Sub Intervalo(desde As Date, hasta As Date)
+        Responder(Of TBF_IntervaloFechas)(Sub(f)
+                                              f.FechaDesde = desde : f.FechaHasta = hasta
+                                              Pulsar(f, "Aceptar")
+                                          End Sub)
+    End Sub
+
+    Private Sub AlEsperar(sender As Object, e As EventArgs)
+        If _respuestas.Count = 0 Then Return
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            If f.Visible AndAlso f.Modal AndAlso Not _respondidas.Contains(f) AndAlso _respuestas.Peek.Key.IsInstanceOfType(f) Then
+                _respondidas.Add(f)
+                _respuestas.Dequeue().Value.Invoke(f)
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Clicks the bar button or menu entry of a window shown with this text.</summary>
+    Public Shared Sub Pulsar(f As Control, texto As String)
+        Barras(f).SelectMany(Function(t) Items(t.Items)).First(Function(i) i.Text.Replace("&", "") = texto).PerformClick()
+    End Sub
+
+    Private Shared Iterator Function Barras(c As Control) As IEnumerable(Of ToolStrip)
+        If TypeOf c Is ToolStrip Then Yield CType(c, ToolStrip)
+        For Each h As Control In c.Controls
+            For Each t In Barras(h) : Yield t : Next
+        Next
+    End Function
+
+    Private Shared Iterator Function Items(l As ToolStripItemCollection) As IEnumerable(Of ToolStripItem)
+        For Each i As ToolStripItem In l
+            Yield i
+            If TypeOf i Is ToolStripDropDownItem Then
+                For Each s In Items(CType(i, ToolStripDropDownItem).DropDownItems) : Yield s : Next
+            End If
+        Next
+    End Function
+
+    ''' <summary>Clicks an entry that 024 adds to the Actual or Selección menu of a list screen.</summary>
+    Public Shared Sub PulsarMenu(menu As DevExpress.XtraBars.BarSubItem, texto As String)
+        menu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).First(Function(l) l.Item.Caption = texto).Item.PerformClick()
+    End Sub
+
+    ''' <summary>Selects the rows of a list screen whose field has these values, the first one current.</summary>
+    Public Shared Sub Seleccionar(f As NorsaNia.FMaestro, campo As String, ParamArray ids As Integer())
+        Dim v = f.StrGrid.GridV
+        v.ClearSelection()
+        For h = 0 To v.RowCount - 1
+            If ids.Contains(CInt(v.GetRowCellValue(h, campo))) Then
+                If v.GetSelectedRows.Length = 0 Then v.FocusedRowHandle = h
+                v.SelectRow(h)
+            End If
+        Next
+    End Sub
+#End Region
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        If _escuchando Then RemoveHandler Application.Idle, AddressOf AlEsperar
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
         Try
             Db.Conexion.Close()
             Adv.Conexion.Close()

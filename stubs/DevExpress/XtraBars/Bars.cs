@@ -532,9 +532,11 @@ namespace DevExpress.XtraBars
         internal void Fit()
         {
             bool vertical = Dock == System.Windows.Forms.DockStyle.Left || Dock == System.Windows.Forms.DockStyle.Right;
-            int s = 0; foreach (Control c in Controls) if (c.Visible) s += vertical ? c.Width : c.Height;
+            int s = 0; foreach (Control c in Controls) if (c.Visible) s += vertical ? Math.Max(c.Width, Ancho(c)) : c.Height;
             if (vertical) Width = s; else Height = s;
         }
+        /// <summary>A vertical bar is as wide as its widest item.</summary>
+        static int Ancho(Control c) => c is ToolStrip t && t.Items.Count > 0 ? t.Items.Cast<ToolStripItem>().Max(i => i.GetPreferredSize(Size.Empty).Width) + t.Padding.Horizontal + 4 : 0;
         protected override void OnControlAdded(ControlEventArgs e) { base.OnControlAdded(e); e.Control.VisibleChanged += (s, a) => Fit(); e.Control.SizeChanged += (s, a) => Fit(); Fit(); }
         protected override void OnControlRemoved(ControlEventArgs e) { base.OnControlRemoved(e); Fit(); }
     }
@@ -574,7 +576,7 @@ namespace DevExpress.XtraBars
         public void BeginInit() => init++;
         public void EndInit() { if (init > 0) init--; if (init == 0) Build(); }
         public void BeginUpdate() => init++;
-        public void EndUpdate() => EndInit();
+        public void EndUpdate() { if (init > 0) init--; if (init == 0 && !built) Build(); } // built bars stay: a drop-down may be opening on them
         public void ForceInitialize() => Build();
         void BuildSoon() { if (form.IsHandleCreated) Build(); else form.HandleCreated += (s, e) => { if (!built) Build(); }; }
 

@@ -280,7 +280,8 @@ namespace DevExpress.XtraEditors
             get => visibility;
             set { visibility = value; Panel1Collapsed = value == SplitPanelVisibility.Panel2; Panel2Collapsed = value == SplitPanelVisibility.Panel1; }
         }
-        public SplitCollapsePanel CollapsePanel { get => collapsePanel; set => collapsePanel = value; }
+        /// <summary>A panel already collapsed under the former choice opens again and the chosen one collapses (the designer sets Collapsed first).</summary>
+        public SplitCollapsePanel CollapsePanel { get => collapsePanel; set { bool c = collapsed; if (c) Collapsed = false; collapsePanel = value; if (c) Collapsed = true; } }
         public bool Collapsed
         {
             get => collapsed;

@@ -1,0 +1,184 @@
+Imports System.IO
+
+''' <summary>The rules the jobs rest on: how a workday is built, incidences, holidays and the hour bank, and the error paths.</summary>
+Public Class ReglasTests
+
+    Private Shared Function Dia(b As Base, empleado As String, d As Date, ParamArray marcajes As String()) As DataRow
+        For i = 0 To marcajes.Length - 1
+            b.Marcaje(empleado, d, marcajes(i), If(i Mod 2 = 0, "E", "S"))
+        Next
+        b.Fichajes.Marcajes.ImportarAdv(d, d)
+        b.Fichajes.Jornadas.Procesar_MarcajesSinAcceso(d, d)
+        Return b.Jornada(empleado, d)
+    End Function
+
+    <Fact>
+    Public Sub NiSeImportaNiSeProcesaElDiaDeHoy()
+        Using b As New Base
+            b.Empleado("E001")
+            b.Marcaje("E001", Today, "08:00", "E")
+            Assert.ThrowsAny(Of Exception)(Function() b.Fichajes.Marcajes.ImportarAdv(Today, Today))
+            Assert.False(b.Fichajes.Jornadas.Procesar_MarcajesConAcceso(Today, Today))
+            Assert.False(b.Fichajes.Jornadas.Procesar_MarcajesSinAcceso(Today.AddDays(-1), Today))
+            b.Fichajes.Jornadas.RellenarPrevision(Today, Today)
+            Assert.False(b.Fichajes.Jornadas.ReprocesarJornada(b.Jornada("E001", Today)))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM RH_MarcajesDet"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MasDeDiezHorasDejanLaJornadaPendiente()
+        Using b As New Base
+            b.Empleado("E001")
+            Dim j = Dia(b, "E001", b.Lunes, "07:00", "18:00")
+            Assert.Equal("Pendiente", j("Estado"))
+            Assert.Equal("Exceso Horas", j("TipoMotivo"))
+            Assert.Equal("Marcajes", j("Errores"))
+            Assert.Equal("Marcajes", b.Valor("SELECT ErrorCod FROM RH_ERRORES WHERE Estado = 'Pendiente' AND IdJornada = " & j("IdJornada").ToString))
+            j = Dia(b, "E001", b.Lunes.AddDays(1), "08:00", "12:00", "12:30", "16:30")
+            Assert.Equal("Definitivo", j("Estado"))
+            Assert.Equal(8D, CDec(j("HorasJornada")))
+            ' Without turnstile accesses only entry-to-exit pairs are read, so the break is not a rest period.
+            Assert.Equal(2, CInt(j("NumTramos")))
+            Assert.Equal(0D, CDec(j("HorasDescanso")))
+            Assert.Equal("Teletrabajo", j("Motivo"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnaJornadaDefinitivaNoCambiaAlProcesarDeNuevo()
+        Using b As New Base
+            b.Empleado("E001")
+            Dim j = Dia(b, "E001", b.Lunes, "08:00", "16:00")
+            Assert.Equal("Definitivo", j("Estado"))
+            j = Dia(b, "E001", b.Lunes, "17:00", "18:00")
+            Assert.Equal(8D, CDec(j("HorasJornada")))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM RH_JornadasMarcajes"))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM RH_MarcajesDet WHERE IdJornada IS NULL"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VolverAPrevistoDesligaLosMarcajes()
+        Using b As New Base
+            b.Empleado("E001")
+            Dim j = Dia(b, "E001", b.Lunes, "07:00", "18:00")
+            Assert.True(b.Fichajes.Jornadas.CambiarEstado(CInt(j("IdJornada")), __Jornadas.EnumEstados.Previsto))
+            j = b.Jornada("E001", b.Lunes)
+            Assert.Equal("Previsto", j("Estado"))
+            Assert.True(IsDBNull(j("HorasJornada")))
+            Assert.Equal("00", b.Valor("SELECT COUNT(*) FROM RH_JornadasMarcajes") & b.Valor("SELECT COUNT(*) FROM RH_ERRORES"))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM RH_MarcajesDet WHERE IdJornada IS NULL AND Estado = 'Insertado'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LasJornadasSinContratoQuedanPendientesOSeBorran()
+        Using b As New Base
+            b.Empleado("E004", b.Lunes)
+            b.Fichajes.Jornadas.Nuevo({"Empleado", "Fecha", "Estado", "Calendario"}, {"E004", b.Lunes.AddDays(2), "Previsto", "CAL1"})
+            b.Fichajes.Jornadas.Nuevo({"Empleado", "Fecha", "Estado", "Calendario"}, {"E004", Today.AddDays(2), "Previsto", "CAL1"})
+            b.Fichajes.Jornadas.Nuevo({"Empleado", "Fecha", "Estado", "Calendario"}, {"E004", b.Lunes, "Previsto", "CAL1"})
+            Assert.True(b.Fichajes.Jornadas.Procesar_JornadasSinContrato(b.Lunes, Today.AddDays(5)))
+            Dim j = b.Jornada("E004", b.Lunes.AddDays(2))
+            Assert.Equal("Pendiente", j("Estado"))
+            Assert.Equal("SinContrato", j("Errores"))
+            Assert.True(IsDBNull(j("Calendario")))
+            Assert.Null(b.Jornada("E004", Today.AddDays(2)))
+            Assert.Equal("Previsto", b.Jornada("E004", b.Lunes)("Estado"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnaBajaConMarcajesEsAbsentismoConError()
+        Using b As New Base
+            b.Empleado("E003")
+            Dim d = b.Lunes
+            Dia(b, "E003", d, "08:00", "16:00")
+            b.Sql("INSERT INTO RH_TiposIncidencia (TipoIncidencia, Descripcion, Absentismo) VALUES ('IT', 'Incapacidad temporal', 1)")
+            b.Sql("INSERT INTO RH_Incidencias (Empleado, Descripcion, TipoIncidencia, FechaInicio, FechaFin) VALUES ('E003', 'Baja', 'IT', " & b.Db.SQL.A_Fecha(d) & ", " & b.Db.SQL.A_Fecha(d.AddDays(1)) & ")")
+            Assert.True(b.Fichajes.Jornadas.Procesar_Incidencias(d, d.AddDays(1)))
+            Dim j = b.Jornada("E003", d)
+            Assert.Equal("Descanso|Absentismo|Absent. & Marcaje|Incidencias", String.Join("|", j("TipoJornada"), j("Motivo"), j("TipoMotivo"), j("Errores")))
+            j = b.Jornada("E003", d.AddDays(1))
+            Assert.Equal("Pendiente|Descanso|Absentismo|IT", String.Join("|", j("Estado"), j("TipoJornada"), j("Motivo"), j("TipoMotivo")))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM RH_JornadasIncidencias WHERE Origen = 'Auto'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VacacionesYBolsaDeHoras()
+        Using b As New Base
+            b.Empleado("E002")
+            Dim d = b.Lunes
+            Dim sol = Sub(tipo As String, f As Date, n As Decimal) b.Sql(String.Format("INSERT INTO RH_MovVacacionesBolsa (Empleado, Tipo, Concepto, Fecha, Numero) VALUES ('E002', '{0}', 'Solicitud', {1}, {2})", tipo, b.Db.SQL.A_Fecha(f), n))
+            sol("V", d, 1)
+            sol("V", d.AddDays(1), 1) : sol("V", d.AddDays(1), 1)
+            Dia(b, "E002", d.AddDays(2), "08:00", "14:00")
+            sol("B", d.AddDays(2), 2)
+            Assert.True(b.Fichajes.Jornadas.Procesar_VacacionesBolsa(d, d.AddDays(2)))
+            Dim j = b.Jornada("E002", d)
+            Assert.Equal("Definitivo|Descanso|Vacaciones", String.Join("|", j("Estado"), j("TipoJornada"), j("Motivo")))
+            j = b.Jornada("E002", d.AddDays(1))
+            Assert.Equal("Pendiente|Exceso Vac./Bolsa|VacacionesBolsa", String.Join("|", j("Estado"), j("TipoMotivo"), j("Errores")))
+            j = b.Jornada("E002", d.AddDays(2))
+            Assert.Equal("Definitivo|Laboral|2", String.Join("|", j("Estado"), j("TipoJornada"), CDec(j("HorasBolsa"))))
+            Assert.Equal("4", b.Valor("SELECT COUNT(*) FROM RH_JornadasSolicitudes"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LosDiasPrevistosPasadosSeCierran()
+        Using b As New Base
+            b.Empleado("E001")
+            Dim d = b.Lunes
+            Assert.True(b.Fichajes.Jornadas.RellenarPrevision(d, d.AddDays(6)))
+            Dia(b, "E001", d.AddDays(1), "08:00", "16:00")
+            Assert.True(b.Fichajes.Jornadas.Procesar_JornadasDescanso(d, d.AddDays(6)))
+            Dim j = b.Jornada("E001", d)
+            Assert.Equal("Pendiente|Sin marcajes|Marcajes", String.Join("|", j("Estado"), j("TipoMotivo"), j("Errores")))
+            Assert.Equal("Definitivo", b.Jornada("E001", d.AddDays(1))("Estado"))
+            Assert.Equal("Definitivo|Descanso", String.Join("|", b.Jornada("E001", d.AddDays(5))("Estado"), b.Jornada("E001", d.AddDays(5))("TipoJornada")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaListaDeErroresNoRepiteCodigos()
+        Dim l As New __Errores.ErrorList("", ","c)
+        l.AddItem("Marcajes") : l.AddItem(" Marcajes ") : l.AddItem("Incidencias")
+        Assert.Equal("Marcajes,Incidencias", l.ToString)
+        l.RemoveItem("Marcajes")
+        Assert.False(l.Exists("Marcajes"))
+        Assert.Equal(1, l.Count)
+        Assert.Equal("", __Errores.ListToString(Nothing))
+        Assert.Empty(__Errores.StringToList("  "))
+    End Sub
+
+    <Fact>
+    Public Sub UnaListaDeEmpresasNoValidaNoSeImporta()
+        Using b As New Base
+            b.Marcaje("E001", b.Lunes, "08:00", "E")
+            b.Acceso("E001", b.Lunes, "07:55", "E")
+            Assert.ThrowsAny(Of Exception)(Function() b.Fichajes.Marcajes.ImportarAdv("6) OR (1=1", b.Lunes))
+            Assert.True(b.Fichajes.Accesos.ImportarAdv("6, x", b.Lunes))
+            Assert.Equal("01", b.Valor("SELECT COUNT(*) FROM RH_MarcajesDet") & b.Valor("SELECT COUNT(*) FROM RH_AccesosDet"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElProcesoDiarioAvisaDelError()
+        Using b As New Base
+            Dim buzon = "/tmp/ValroLio.Tests-mail"
+            If Directory.Exists(buzon) Then Directory.Delete(buzon, True)
+            ' A clock-in of yesterday that can't be stored stops the run before the forecast.
+            b.Empleado("E001")
+            b.Marcaje("E001", Today.AddDays(-1), "08:00", "E")
+            b.Sql("DROP TABLE RH_MarcajesDet")
+            b.Fichajes.Jornadas.ProcesarMarcajesDI()
+            Dim eml = File.ReadAllText(Directory.GetFiles(buzon, "*.eml").Single)
+            Assert.Contains("Subject: ProcesarMarcajesDI - Error", eml)
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM RH_JORNADAS"))
+        End Using
+    End Sub
+
+End Class
