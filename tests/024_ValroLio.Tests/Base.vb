@@ -30,11 +30,6 @@ Public Class Base
         Next
         Dim empresa = String.Concat(Regex.Matches(File.ReadAllText(Path.Combine(sistema, "Empresa.sql")), "^CREATE TABLE RH_\w+ \(.*?^\);\r?\n", RegexOptions.Singleline Or RegexOptions.Multiline).Cast(Of Match).Select(Function(m) m.Value))
         Script("ValroLio", File.ReadAllText(Path.Combine(sistema, "Sistema.sql")), File.ReadAllText(Path.Combine(sistema, "Sistema.Datos.sql")))
-        ' The StrAuth columns that the branch parameters and the branch audit use (023's part of Sistema.sql), while it lacks them.
-        If Not Regex.IsMatch(File.ReadAllText(Path.Combine(sistema, "Sistema.sql")), "CREATE TABLE S_ParametrosRama \([^;]*IdPadre") Then
-            Script("ValroLio", "ALTER TABLE S_ParametrosRama ADD Assembly varchar(250), Tipo varchar(250), Opcional varchar(50), Orden int, IdPadre int;" & vbLf &
-                   "ALTER TABLE S_AuditoriaRamas ADD IdFormulario int, IdArbol int, IdUsuario int, Usuario varchar(20), IdAplicacion int, Aplicacion varchar(50), IdPerfilAplicacion int, Perfil varchar(20), IdEntorno int, Entorno varchar(20), Ruta varchar(500);" & vbLf)
-        End If
         Script("ValroLio", empresa, File.ReadAllText(Path.Combine(propio, "ValroLio.sql")), File.ReadAllText(Path.Combine(propio, "ValroLio.Datos.sql")))
         Script("Advanced", File.ReadAllText(Path.Combine(propio, "Advanced.sql")))
         Dim ident = NorsaNia.__Identificacion.__CrearIdentificacion("ValroLio", "ADMIN", "", New StrConfig.__Config("ValroLio", "", "", bin))

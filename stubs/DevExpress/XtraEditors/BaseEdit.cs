@@ -465,14 +465,19 @@ namespace DevExpress.XtraEditors
         {
             var tb = new TextBox { BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle };
             tb.TextChanged += (s, e) => OnTextChanged(e);
-            tb.Leave += (s, e) => Commit();
+            tb.Enter += (s, e) => { editing = true; UpdateDisplay(); };
+            tb.Leave += (s, e) => { editing = false; Commit(); };
             tb.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) Commit(); if (e.KeyCode == Keys.Down && e.Alt) ShowPopup(); };
             return tb;
         }
+        bool editing;
+        /// <summary>While the editor has the focus, or when the mask is the display format too, the text follows Mask.EditMask (e.g. "g" shows the time), as DevExpress's masked edit does.</summary>
+        string Formato => !string.IsNullOrEmpty(Properties.Mask.EditMask) && (editing || Properties.Mask.UseMaskAsDisplayFormat) ? Properties.Mask.EditMask
+                          : string.IsNullOrEmpty(Properties.DisplayFormat.FormatString) ? "d" : Properties.DisplayFormat.FormatString;
         void Commit()
         {
             string t = Inner.Text.Trim();
-            if (t == GetDisplayText(EditValue)) return;
+            if (t == GetDisplayText(EditValue) || EditValue is DateTime c && t == c.ToString(Formato)) { UpdateDisplay(); return; }
             if (t == "") SetValueFromInner(null);
             else if (System.DateTime.TryParse(t, out var d)) SetValueFromInner(d);
             UpdateDisplay();
@@ -480,7 +485,9 @@ namespace DevExpress.XtraEditors
         protected override void UpdateDisplay()
         {
             if (Inner == null) return;
-            var t = EditValue is DateTime d ? d.ToString(string.IsNullOrEmpty(Properties.DisplayFormat.FormatString) ? "d" : Properties.DisplayFormat.FormatString) : GetDisplayText(EditValue);
+            string t;
+            try { t = EditValue is DateTime d ? d.ToString(Formato) : GetDisplayText(EditValue); }
+            catch (FormatException) { t = GetDisplayText(EditValue); }
             if (Inner.Text != t) Sync(() => Inner.Text = t);
         }
         public override void ShowPopup()
