@@ -65,36 +65,33 @@ Public Class Base
     ''' <summary>An employee of post P1 (structure PROD) on calendar CAL1, from a year back (or only until baja).</summary>
     Public Sub Empleado(codigo As String, Optional baja As Date = Nothing)
         If Valor("SELECT COUNT(*) FROM RH_Plazas") = "0" Then
-            Sql("INSERT INTO RH_Estructuras (Estructura, Nombre, Orden) VALUES ('PROD', 'Producción', 1)")
-            Sql("INSERT INTO RH_Plazas (Plaza, Nombre, Estructura) VALUES ('P1', 'Operario', 'PROD')")
-            Sql("INSERT INTO RH_Calendarios (Calendario, Nombre) VALUES ('CAL1', 'Lunes a viernes')")
+            Db.NuevoRegistro("RH_Estructuras", {"Estructura", "Nombre", "Orden"}, {"PROD", "Producción", 1})
+            Db.NuevoRegistro("RH_Plazas", {"Plaza", "Nombre", "Estructura"}, {"P1", "Operario", "PROD"})
+            Db.NuevoRegistro("RH_Calendarios", {"Calendario", "Nombre"}, {"CAL1", "Lunes a viernes"})
             For d = 0 To 60
                 Dim f = Lunes.AddDays(d - 14)
                 Dim laboral = f.DayOfWeek <> DayOfWeek.Saturday AndAlso f.DayOfWeek <> DayOfWeek.Sunday
-                Sql(String.Format("INSERT INTO RH_CalendariosLin (Calendario, Fecha, Desde, Hasta, Jornada) VALUES ('CAL1', {0}, '{1}', '{2}', {3})",
-                                  Db.SQL.A_Fecha(f), If(laboral, "08:00", "00:00"), If(laboral, "16:00", "00:00"), If(laboral, 8, 0)))
+                Db.NuevoRegistro("RH_CalendariosLin", {"Calendario", "Fecha", "Desde", "Hasta", "Jornada"}, {"CAL1", f, If(laboral, "08:00", "00:00"), If(laboral, "16:00", "00:00"), If(laboral, 8, 0)})
             Next
         End If
-        Sql(String.Format("INSERT INTO RH_Empleados (Empleado, NombreCompleto, Mando, Plaza, Calendario, FechaIngreso, FechaBaja, FechaCrea) VALUES ('{0}', 'Empleado {0}', 'M01', 'P1', 'CAL1', {1}, {2}, {1})",
-                          codigo, Db.SQL.A_Fecha(Today.AddYears(-1)), If(baja = Nothing, "NULL", Db.SQL.A_Fecha(baja))))
+        Db.NuevoRegistro("RH_Empleados", {"Empleado", "NombreCompleto", "Mando", "Plaza", "Calendario", "FechaIngreso", "FechaBaja", "FechaCrea"},
+                         {codigo, "Empleado " & codigo, "M01", "P1", "CAL1", Today.AddYears(-1), If(baja = Nothing, DBNull.Value, CObj(baja)), Today.AddYears(-1)})
     End Sub
 
     ''' <summary>A clock-in at an attendance terminal of Advanced ("HH:mm", E or S).</summary>
     Public Sub Marcaje(empleado As String, fecha As Date, hora As String, tipoMov As String, Optional terminal As Integer = 4001)
-        Adv.EjecutarSql(String.Format("INSERT INTO Marcajes (Empresa, Productor, Terminal, TipoMov, Fecha, Hora, FechaHoraReal) VALUES (6, '{0}', {1}, '{2}', {3}, '{4}', {5})",
-                                      empleado, terminal, tipoMov, Adv.SQL.A_Fecha(fecha), hora, Adv.SQL.A_Fecha(fecha.Add(TimeSpan.Parse(hora)), True)), False)
+        Adv.NuevoRegistro("Marcajes", {"Empresa", "Productor", "Terminal", "TipoMov", "Fecha", "Hora", "FechaHoraReal"}, {6, empleado, terminal, tipoMov, fecha, hora, fecha.Add(TimeSpan.Parse(hora))})
     End Sub
 
     ''' <summary>A pass through a door or turnstile of Advanced (the perimeter turnstile 4201 unless said).</summary>
     Public Sub Acceso(empleado As String, fecha As Date, hora As String, tipoMov As String, Optional terminal As Integer = 4201)
-        Adv.EjecutarSql(String.Format("INSERT INTO Acc_Accesos (Empresa, Productor, Terminal, TipoMov, Tarjeta, Fecha, Hora) VALUES (6, '{0}', {1}, '{2}', '{0}', {3}, '{4}')",
-                                      empleado, terminal, tipoMov, Adv.SQL.A_Fecha(fecha), hora), False)
+        Adv.NuevoRegistro("Acc_Accesos", {"Empresa", "Productor", "Terminal", "TipoMov", "Tarjeta", "Fecha", "Hora"}, {6, empleado, terminal, tipoMov, empleado, fecha, hora})
     End Sub
 
     ''' <summary>A terminal of the access-control system, in the program's terminals master too.</summary>
     Public Sub Terminal(terminal As Integer, estructura As String)
         Fichajes.Terminales.Nuevo({"Terminal", "Descripcion", "Estructura"}, {terminal, "Terminal " & terminal, estructura})
-        Adv.EjecutarSql("INSERT INTO Terminal (Terminal, Descripcion) VALUES (" & terminal & ", 'Terminal " & terminal & "')", False)
+        Adv.NuevoRegistro("Terminal", {"Terminal", "Descripcion"}, {terminal, "Terminal " & terminal})
     End Sub
 
 #Region "Windows"

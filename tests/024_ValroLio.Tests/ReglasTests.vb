@@ -95,8 +95,8 @@ Public Class ReglasTests
             b.Empleado("E003")
             Dim d = b.Lunes
             Dia(b, "E003", d, "08:00", "16:00")
-            b.Sql("INSERT INTO RH_TiposIncidencia (TipoIncidencia, Descripcion, Absentismo) VALUES ('IT', 'Incapacidad temporal', 1)")
-            b.Sql("INSERT INTO RH_Incidencias (Empleado, Descripcion, TipoIncidencia, FechaInicio, FechaFin) VALUES ('E003', 'Baja', 'IT', " & b.Db.SQL.A_Fecha(d) & ", " & b.Db.SQL.A_Fecha(d.AddDays(1)) & ")")
+            b.Db.NuevoRegistro("RH_TiposIncidencia", {"TipoIncidencia", "Descripcion", "Absentismo"}, {"IT", "Incapacidad temporal", 1})
+            b.Db.NuevoRegistro("RH_Incidencias", {"Empleado", "Descripcion", "TipoIncidencia", "FechaInicio", "FechaFin"}, {"E003", "Baja", "IT", d, d.AddDays(1)})
             Assert.True(b.Fichajes.Jornadas.Procesar_Incidencias(d, d.AddDays(1)))
             Dim j = b.Jornada("E003", d)
             Assert.Equal("Descanso|Absentismo|Absent. & Marcaje|Incidencias", String.Join("|", j("TipoJornada"), j("Motivo"), j("TipoMotivo"), j("Errores")))
@@ -111,7 +111,7 @@ Public Class ReglasTests
         Using b As New Base
             b.Empleado("E002")
             Dim d = b.Lunes
-            Dim sol = Sub(tipo As String, f As Date, n As Decimal) b.Sql(String.Format("INSERT INTO RH_MovVacacionesBolsa (Empleado, Tipo, Concepto, Fecha, Numero) VALUES ('E002', '{0}', 'Solicitud', {1}, {2})", tipo, b.Db.SQL.A_Fecha(f), n))
+            Dim sol = Sub(tipo As String, f As Date, n As Decimal) b.Db.NuevoRegistro("RH_MovVacacionesBolsa", {"Empleado", "Tipo", "Concepto", "Fecha", "Numero"}, {"E002", tipo, "Solicitud", f, n})
             sol("V", d, 1)
             sol("V", d.AddDays(1), 1) : sol("V", d.AddDays(1), 1)
             Dia(b, "E002", d.AddDays(2), "08:00", "14:00")

@@ -32,7 +32,7 @@ Public Class TrabajosTests
             b.Acceso("E001", d, "07:55", "E") : b.Acceso("E001", d, "16:10", "S")
             b.Marcaje("E001", d, "08:00", "E") : b.Marcaje("E001", d, "16:05", "S")
             b.Marcaje("E004", d, "09:00", "E")
-            b.Sql("INSERT INTO RH_TarjetasPrestamo (EmpleadoPrestamo, Empleado, FechaPrestamo, FechaDevolucion) VALUES ('E004', 'E003', " & b.Db.SQL.A_Fecha(d, True) & ", " & b.Db.SQL.A_Fecha(d.AddHours(12), True) & ")")
+            b.Db.NuevoRegistro("RH_TarjetasPrestamo", {"EmpleadoPrestamo", "Empleado", "FechaPrestamo", "FechaDevolucion"}, {"E004", "E003", d, d.AddHours(12)})
             For i = 1 To 2
                 Assert.True(b.Fichajes.Accesos.ImportarAdv(d, d))
                 Assert.True(b.Fichajes.Marcajes.ImportarAdv(d, d))
