@@ -29,11 +29,6 @@ public class Base : IDisposable
         var empresa = File.ReadAllText(Path.Combine(sql, "Empresa.sql"));
         foreach (var db in new[] { "Sistema", "Empresa1" }) File.Delete(Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), db + ".db"));
         Script("Sistema", sistema + File.ReadAllText(Path.Combine(sql, "Sistema.Datos.sql")));
-        // The permissions dialog reads these from the system database; until the shipped schema holds them.
-        if (!sistema.Contains("CREATE TABLE UT_ReglasGrid ")) Script("Sistema", Tablas(empresa, "UT_ReglasGrid"));
-        if (!sistema.Contains("CREATE TABLE S_PermisosEntidades ")) Script("Sistema", "CREATE TABLE S_PermisosEntidades (IdPermiso int IDENTITY(1,1) NOT NULL PRIMARY KEY, IdEntorno int, IdAplicacion int, " +
-            "Maestro varchar(100), Accion varchar(100), IdElemento int, Elemento varchar(100), TipoEntidad varchar(1), IdEntidad int, Entidad varchar(50), Denegado bit, " +
-            "UsuarioCrea varchar(25), FechaCrea datetime, UsuarioModifica varchar(25), FechaModifica datetime, UsuarioAnulacion varchar(25), FechaAnulacion datetime, Observaciones text);\n");
         Script("Empresa1", Tablas(empresa, "TB_FAMILIAS", "TB_TIPOS_TERCERO", "TB_TERCEROS", "TB_CENTROS", "ARTICULOS", "TB_DEPO_CAB", "TB_DEPO_LIN", "UT_ReglasGrid") +
             "INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('001', 'Vacuno');\nINSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('002', 'Porcino');\n" +
             "INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('003', 'Ovino');\n" +

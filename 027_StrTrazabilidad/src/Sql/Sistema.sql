@@ -668,3 +668,36 @@ CREATE TABLE UT_Excelerator (
     FechaAnulacion datetime,
     Observaciones text
 );
+
+CREATE TABLE S_PermisosEntidades (
+    IdPermiso int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    IdEntorno int,
+    IdAplicacion int,
+    Maestro varchar(100),
+    Accion varchar(100),
+    IdElemento int,
+    Elemento varchar(100),
+    TipoEntidad varchar(1),
+    IdEntidad int,
+    Entidad varchar(50),
+    Denegado bit,
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+CREATE TABLE UT_ReglasGrid (
+    Regla varchar(50),
+    columna varchar(50),
+    Expresion varchar(50),
+    ESTILO varchar(50),
+    FilaCompleta bit,
+    MostrarError bit,
+    TipoLista varchar(20),
+    CodLista varchar(20),
+    Equipo varchar(50)
+);
