@@ -37,7 +37,7 @@ namespace DevExpress.DashboardWin
         XDocument doc;
         public DashboardViewer() { Controls.Add(list); }
         public string DashboardSource { get; private set; }
-        public void LoadDashboard(string path) { doc = XDocument.Load(path); DashboardSource = path; Show(); }
+        public void LoadDashboard(string path) { doc = XDocument.Load(path); DashboardSource = path; Show(); MostrarDatos(); }
         public void LoadDashboardLayout(string path) => LoadDashboard(path);
         public void SaveDashboardLayout(string path) { (doc ?? new XDocument(new XElement("Dashboard"))).Save(path); }
         new void Show()
