@@ -38,7 +38,7 @@ namespace DevExpress.DashboardWin
         public DashboardViewer() { Controls.Add(list); }
         public string DashboardSource { get; private set; }
         public void LoadDashboard(string path) { doc = XDocument.Load(path); DashboardSource = path; Show(); MostrarDatos(); }
-        public void LoadDashboardLayout(string path) => LoadDashboard(path);
+        public void LoadDashboardLayout(string path) => LeerLayout(path);
         public void SaveDashboardLayout(string path) { (doc ?? new XDocument(new XElement("Dashboard"))).Save(path); }
         new void Show()
         {

@@ -1,5 +1,5 @@
 // Stand-in for DevExpress.DashboardWin.DashboardViewer (added for 016 ZalsaNia): the data of the
-// dashboard's SQL data sources. Each item bound to a data source (DataSource, DataMember) shows the
+// dashboard's SQL data sources, kept when a layout is read. Each item bound to a data source (DataSource, DataMember) shows the
 // rows of that query as a grid under the list of items. A data source is
 //   <SqlDataSource ComponentName="ds"><Connection ConnectionString="server=.;database=Empresa1" />
 //     <Query Name="q"><Sql>SELECT ...</Sql></Query></SqlDataSource>
@@ -47,6 +47,18 @@ namespace DevExpress.DashboardWin
             datos.BringToFront();
             list.Dock = DockStyle.Top;
             list.Height = 100;
+        }
+
+        // A layout arranges the title and items; the data sources stay those of the loaded dashboard.
+        void LeerLayout(string path)
+        {
+            var layout = XDocument.Load(path);
+            layout.Root.Element("DataSources")?.Remove();
+            var fuentes = doc?.Root?.Element("DataSources");
+            if (fuentes != null) layout.Root.Add(new XElement(fuentes));
+            doc = layout;
+            Show();
+            MostrarDatos();
         }
 
         DataTable Consultar(string fuente, string miembro)
