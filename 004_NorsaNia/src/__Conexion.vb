@@ -44,7 +44,7 @@ Public Class __Conexion
     Private _listados As __Listados
     Private _eventos As New Dictionary(Of BasesDeDatos, __Eventos)
     Private _sqlPredefinidas As New Dictionary(Of BasesDeDatos, __Maestro)
-    Private _fechas As __Maestro
+    Private _fechas As __Fechas
     Private _gestionCambios As __Maestro
     Private _codigosAlternativos As __CodigosAlternativos
     Private _imagenes As SW.__Imagenes
@@ -224,12 +224,9 @@ Public Class __Conexion
     End Property
 
     ''' <summary>Dates of the calendar (holidays and working days) in UT_Fechas.</summary>
-    Public ReadOnly Property Fechas As __Maestro
+    Public ReadOnly Property Fechas As __Fechas
         Get
-            If _fechas Is Nothing Then
-                _fechas = New __Maestro(Me, "Fechas", __Maestro.Crear_DD("UT_Fechas", "FEC", "IdFecha", "", "Nombre", "UsuarioCrea", "FechaCrea",
-                                        "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observaciones", True, 0), "Fechas", 0, BasesDeDatos.Sistema)
-            End If
+            If _fechas Is Nothing Then _fechas = New __Fechas(Me, BasesDeDatos.Sistema)
             Return _fechas
         End Get
     End Property
@@ -282,11 +279,12 @@ Public Class __Conexion
     ''' <summary>Shows the data dictionary of a database.</summary>
     Public Function WinPantallaDiccionario(Optional config As Object = Nothing, Optional base As BasesDeDatos = BasesDeDatos.Principal) As Boolean
         Dim d As SW.__DB = Db(base)
-        If d Is Nothing OrElse d.Diccionario Is Nothing Then
+        If d Is Nothing Then
             SW.Util.DarMensaje("La base de datos no tiene diccionario")
             Return False
         End If
-        Return d.Diccionario.w_Mostrar(Nothing, d)
+        ' Without a dictionary file the window shows the tables the database itself reports.
+        Return SW.__Diccionario.__w_Mostrar(d.Diccionario, Nothing, d)
     End Function
 
     Private ReadOnly _maestros As New Dictionary(Of String, __Maestro)(StringComparer.OrdinalIgnoreCase)
@@ -311,6 +309,7 @@ Public Class __Conexion
         If Not __EstructuraFramework.Comprobar(p, listaLog) Then ok = False
         If Not WorkflowManager.__ComprobarEstructura(p, listaLog) Then ok = False
         If Not __MailManager.__ComprobarEstructura(p, listaLog) Then ok = False
+        If Not DorraLor.__Vinculos.ComprobarEstructura(p) Then ok = False
         If Log IsNot Nothing AndAlso Not Log.ComprobarEstructura() Then ok = False
         Return ok
     End Function

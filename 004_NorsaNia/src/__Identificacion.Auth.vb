@@ -68,6 +68,7 @@ Partial Public Class __Identificacion
         Aplicacion = If(aplicacion_, "")
         Dim dt As DataTable = If(_db Is Nothing, Nothing, __Consulta.Tabla(_db, "SELECT IdAplicacion FROM S_Aplicaciones WHERE Aplicacion=@p0", Aplicacion))
         IdAplicacion = If(dt Is Nothing OrElse dt.Rows.Count = 0, 0, SL.__DB.__A_Integer(dt.Rows(0)(0)))
+        LeerPerfilAplicacion()
         BorrarCache()
         Return True
     End Function
@@ -100,11 +101,12 @@ Partial Public Class __Identificacion
 
     ''' <summary>The data dictionary of the system database.</summary>
     Public Function WinPantallaDiccionarioSistema() As Boolean
-        If _db Is Nothing OrElse _db.Diccionario Is Nothing Then
+        If _db Is Nothing Then
             SW.Util.DarMensaje("La base de datos del sistema no tiene diccionario")
             Return False
         End If
-        Return _db.Diccionario.w_Mostrar(Nothing, _db)
+        ' Without a dictionary file the window shows the tables the database itself reports.
+        Return SW.__Diccionario.__w_Mostrar(_db.Diccionario, Nothing, _db)
     End Function
 
     ''' <summary>A short code a user can start a program with instead of his name: eight hexadecimal digits derived from the user and the program.</summary>

@@ -76,7 +76,18 @@ CREATE TABLE S_AuditoriaRamas (
     FechaAnulacion datetime,
     Observacion text,
     IdRama int,
-    Fecha datetime
+    Fecha datetime,
+    IdFormulario int,
+    IdArbol int,
+    IdUsuario int,
+    Usuario varchar(20),
+    IdAplicacion int,
+    Aplicacion varchar(50),
+    IdPerfilAplicacion int,
+    Perfil varchar(20),
+    IdEntorno int,
+    Entorno varchar(20),
+    Ruta varchar(500)
 );
 
 CREATE TABLE S_Departamentos (
@@ -171,7 +182,12 @@ CREATE TABLE S_ParametrosRama (
     Observacion text,
     Valor text,
     NoUsar varchar(50),
-    IdRama int
+    IdRama int,
+    Assembly varchar(250),
+    Tipo varchar(250),
+    Opcional varchar(50),
+    Orden int,
+    IdPadre int
 );
 
 CREATE TABLE S_Perfiles (
@@ -319,7 +335,8 @@ CREATE TABLE S_PerfilesUsuario (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
-    IdPerfilAplicacion int
+    IdPerfilAplicacion int,
+    Orden int
 );
 
 CREATE TABLE S_Puestos (
@@ -575,6 +592,24 @@ CREATE TABLE T_Version (
     Equipo varchar(100)
 );
 
+-- Change management of StrAuth's applications (NorsaNia __Conexion.GestionCambios, filtered by IdApp).
+CREATE TABLE UT_GestionCambios (
+    IdCambio int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Maestro varchar(100),
+    Registro varchar(100),
+    Asunto varchar(200),
+    Descripcion text,
+    Estado varchar(20),
+    IdApp int,
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
 CREATE TABLE UT_Mail (
     IdMail int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Mail varchar(15) NOT NULL,
@@ -618,4 +653,51 @@ CREATE TABLE UT_Mail (
     UsuarioModifica varchar(20),
     FechaModifica datetime,
     Observaciones text
+);
+
+CREATE TABLE UT_Excelerator (
+    Excelerator varchar(15) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    Tipo varchar(20),
+    ISql text,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+CREATE TABLE S_PermisosEntidades (
+    IdPermiso int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    IdEntorno int,
+    IdAplicacion int,
+    Maestro varchar(100),
+    Accion varchar(100),
+    IdElemento int,
+    Elemento varchar(100),
+    TipoEntidad varchar(1),
+    IdEntidad int,
+    Entidad varchar(50),
+    Denegado bit,
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+CREATE TABLE UT_ReglasGrid (
+    Regla varchar(50),
+    columna varchar(50),
+    Expresion varchar(50),
+    ESTILO varchar(50),
+    FilaCompleta bit,
+    MostrarError bit,
+    TipoLista varchar(20),
+    CodLista varchar(20),
+    Equipo varchar(50)
 );
