@@ -65,8 +65,8 @@ Public Class __Conexion
 
     ''' <summary>
     ''' The database given for a slot. The system slot falls back to the principal one and the
-    ''' principal to the system one, the master slot to the system one, and the log slot to the
-    ''' principal one (else the system one).
+    ''' principal to the system one, the master slot to the system one, and the log slot to the one
+    ''' that holds the master log.
     ''' </summary>
     Public ReadOnly Property Db(Optional base As BasesDeDatos = BasesDeDatos.Principal) As SW.__DB
         Get
@@ -74,11 +74,7 @@ Public Class __Conexion
             Select Case base
                 Case BasesDeDatos.Principal
                     If _dbs.ContainsKey(BasesDeDatos.Sistema) Then Return _dbs(BasesDeDatos.Sistema)
-                Case BasesDeDatos.Logs
-                    ' The log of the masters stands beside the masters it logs.
-                    If _dbs.ContainsKey(BasesDeDatos.Principal) Then Return _dbs(BasesDeDatos.Principal)
-                    If _dbs.ContainsKey(BasesDeDatos.Sistema) Then Return _dbs(BasesDeDatos.Sistema)
-                Case BasesDeDatos.Sistema, BasesDeDatos.DBM
+                Case BasesDeDatos.Sistema, BasesDeDatos.DBM, BasesDeDatos.Logs
                     If _dbs.ContainsKey(BasesDeDatos.Sistema) Then Return _dbs(BasesDeDatos.Sistema)
                     If _dbs.ContainsKey(BasesDeDatos.Principal) Then Return _dbs(BasesDeDatos.Principal)
             End Select

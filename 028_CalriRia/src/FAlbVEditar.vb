@@ -242,7 +242,7 @@ Partial Public Class FAlbVEditar
             CoPrioridad.Items.AddRange({"Normal", "1", "2"})
             CoTipoExpedicion.Items.AddRange({"Cliente", "Proveedor"})
             CoTipoAlb.Items.AddRange({"", "R", "D", "F", "U", "S"})
-            _core.Sistema.Monedas.WinRellenaCombo(CoDivisa, False, "{OmitirAnulados}", "{CampoNombre}", False, False, "", True, "")
+            _core.Sistema.Monedas.WinRellenaCombo(CoDivisa, False, "{OmitirAnulados}", "{CampoNombre}", True, False, "", True, "")
             CoPrioridad.SelectedIndex = 0
             CoTipoAlb.SelectedIndex = If(_EsPedido, 0, 1)
             CoTipoExpedicion.SelectedIndex = 0

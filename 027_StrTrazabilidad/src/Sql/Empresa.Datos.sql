@@ -5,3 +5,14 @@
 
 -- The delegation that T_Empresas.DelegacionDefecto names.
 INSERT INTO TB_DELEGACIONES (Empresa, Delegacion, Nombre_Delega, FechaCrea) VALUES ('EMP1', '01', 'Delegación 1', GETDATE());
+
+-- The currency of the company's documents.
+INSERT INTO T_Monedas (Moneda, Nombre, Abreviatura, CodigoIso, CodigoIsoAlfa, FormatoImportes, FormatoPrecios,
+    CambioPts, CambioEur, Genero, ParteEnteraSingular, ParteEnteraPlural, ParteDecimalSingular,
+    ParteDecimalPlural, FechaCrea)
+VALUES ('EUR', 'Euro', 'EUR', '978', 'EUR', '#,###,##0.00', '#,###,##0.00', 166.386, 1, 'M',
+    'euro', 'euros', 'céntimo', 'céntimos', GETDATE());
+
+-- The operation types the documents take by default: national sales (VNAC) and purchases.
+INSERT INTO D_Tipos_Operacion (TipOp, Descripcion, R_S, LLEVA_IVA, LLEVA_RE) VALUES ('VNAC', 'Ventas nacionales', 'R', 1, 0);
+INSERT INTO D_Tipos_Operacion (TipOp, Descripcion, R_S, LLEVA_IVA, LLEVA_RE) VALUES ('CNAC', 'Compras nacionales', 'S', 1, 0);

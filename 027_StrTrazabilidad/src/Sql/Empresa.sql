@@ -2253,7 +2253,17 @@ CREATE TABLE TB_CENTROS (
     PISO varchar(50),
     LETRA varchar(50),
     Pais varchar(4),
-    FechaAnulacion datetime
+    FechaAnulacion datetime,
+    CH_CONTROL_ENVASES bit,
+    COD_CADENA varchar(50),
+    COD_CANAL varchar(50),
+    COD_TIPFAC varchar(50),
+    COD_TIPO_DEFECTO varchar(50),
+    NC_CENTRO varchar(50),
+    NC_SECCION varchar(50),
+    NUESTRO_CODIGO varchar(50),
+    PORC_RAPPEL decimal(18,4),
+    SERIE_ALBV varchar(50)
 );
 
 CREATE TABLE TB_CENTROS_CLI (
@@ -2773,7 +2783,21 @@ CREATE TABLE TB_ELEM_PEDIDO (
     DESC4 decimal(18,4),
     DESC5 decimal(18,4),
     OP_Codigo varchar(50),
-    OP_Linea varchar(50)
+    OP_Linea varchar(50),
+    TIP_DESCAB varchar(5),
+    DESCAB varchar(50),
+    TIP_DESC1 varchar(50),
+    TIP_DESC2 varchar(50),
+    TIP_DESC3 varchar(50),
+    TIP_DESC4 varchar(50),
+    TIP_DESC5 varchar(50),
+    UD_FACT varchar(50),
+    IMP_DESC_LINEAS decimal(18,4),
+    BASE_PTS decimal(18,4),
+    IMP_DESC_CAB decimal(18,4),
+    IMP_TRAS_DL decimal(18,4),
+    CANTIDAD decimal(18,4),
+    PRIMARY KEY (COD_PEDIDO, SIGES_NMLINEA)
 );
 
 CREATE TABLE TB_ENVASES (
@@ -3461,7 +3485,60 @@ CREATE TABLE TB_PEDIDOS (
     COD_MODIFICACION varchar(20),
     IMP_P_VERDE decimal(18,4),
     Nombre_Centro varchar(100),
-    NumAlbaran int
+    NumAlbaran int,
+    ADUANA varchar(50),
+    AGENTE2 varchar(50),
+    AGENTE3 varchar(50),
+    ALMACEN varchar(50),
+    BRUTO_EUR decimal(18,4),
+    CDPOSTAL varchar(50),
+    CH_RECTIFICATIVO bit,
+    CIERREPREV datetime,
+    COMERCIAL_INT varchar(50),
+    CONFORMADO_POR varchar(50),
+    CUOTA_RECARGO decimal(18,4),
+    DESC_EUR decimal(18,4),
+    DIRECCION varchar(50),
+    DTO_CAB decimal(18,4),
+    DTO_LIN decimal(18,4),
+    ENVASES bit,
+    EXPORTADO bit,
+    FECHA_MODIF datetime,
+    IDACCESO int,
+    IMPORTE_DESC decimal(18,4),
+    IMPORTE_NETO decimal(18,4),
+    MODIFICADO_POR varchar(50),
+    OBS_INTERNAS text,
+    PACK varchar(50),
+    POBLACION varchar(50),
+    PREPARACIONPREV datetime,
+    PROVINCIA varchar(50),
+    RECTIFICA_A varchar(50),
+    SIGLA varchar(50),
+    TARIFA varchar(50),
+    TOTAL_EUR decimal(18,4),
+    TRANSPORTISTA varchar(50),
+    NOFACTURABLE bit,
+    PAIS varchar(50),
+    TELEFONO varchar(50),
+    NC_PROVEEDOR varchar(50),
+    NC_CENTRO varchar(50),
+    NC_SECCION varchar(50),
+    COD_CANAL varchar(50),
+    COD_CADENA varchar(50),
+    TIPFAC varchar(50),
+    DESTINO_PAIS varchar(50),
+    ORIGEN varchar(50),
+    IVASD decimal(18,4),
+    RECSD decimal(18,4),
+    N_BULTOS decimal(18,4),
+    BRUTO_PTS decimal(18,4),
+    DESC_PTS decimal(18,4),
+    BASE_PTS decimal(18,4),
+    IVA_PTS decimal(18,4),
+    RE_PTS decimal(18,4),
+    TOTAL_PTS decimal(18,4),
+    TOTAL_KG_SERV decimal(18,4)
 );
 
 CREATE TABLE TB_PED_ENVASES (
@@ -3774,6 +3851,17 @@ CREATE TABLE TB_TERCEROS (
     MV_Plus varchar(50),
     EMAIL varchar(100),
     WWW varchar(100),
+    AGENTE varchar(50),
+    AGENTE2 varchar(50),
+    AGENTE3 varchar(50),
+    COD_CANAL varchar(50),
+    COD_TIPFAC varchar(50),
+    COMERCIAL_INT varchar(50),
+    NC_CENTRO varchar(50),
+    NC_SECCION varchar(50),
+    NUESTRO_CODIGO varchar(50),
+    PORC_RAPPEL decimal(18,4),
+    SERIE_ALBV varchar(50),
     PRIMARY KEY (COD_TERCERO)
 );
 
@@ -4285,3 +4373,62 @@ CREATE VIEW V_TERCEROS_TIPO AS
 SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_TERC_TIPO
 UNION
 SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_CENTROS_TIPO;
+
+-- The currencies as the company reads them (028: __Sistema.__Monedas on the company database).
+CREATE TABLE T_Monedas (
+    Moneda varchar(5) NOT NULL,
+    Nombre varchar(50),
+    Abreviatura varchar(5),
+    CodigoIso varchar(3),
+    CodigoIsoAlfa varchar(3),
+    FormatoImportes varchar(20),
+    FormatoPrecios varchar(20),
+    CambioPts float,
+    CambioEur float,
+    FechaCambio datetime,
+    Genero varchar(1),
+    ParteEnteraSingular varchar(20),
+    ParteEnteraPlural varchar(20),
+    ParteDecimalSingular varchar(20),
+    ParteDecimalPlural varchar(20),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    Observacion text,
+    PRIMARY KEY (Moneda)
+);
+
+-- The operation types (VAT regimes) and VAT types of the documents (028: __TiposOperacion,
+-- __TiposIva and __CorrespondenciaIva on the company database).
+CREATE TABLE D_Tipos_Operacion (
+    TipOp varchar(10) NOT NULL,
+    Descripcion varchar(100),
+    R_S varchar(1),
+    LLEVA_IVA bit,
+    LLEVA_RE bit,
+    PRIMARY KEY (TipOp)
+);
+
+CREATE TABLE D_Tipos_Iva (
+    TipIva varchar(10) NOT NULL,
+    Descripcion varchar(100),
+    P_IVA decimal(18,4),
+    P_RE decimal(18,4),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    PRIMARY KEY (TipIva)
+);
+
+CREATE TABLE D_Corresp_Iva (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TIPIVA_VIEJO varchar(10),
+    TIPIVA_NUEVO varchar(10),
+    FECHA_CAMBIO datetime
+);

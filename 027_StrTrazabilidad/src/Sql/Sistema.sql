@@ -12,8 +12,9 @@ CREATE TABLE D_Diccionarios (
     Orden int
 );
 
+-- Also the log of the masters' and documents' changes (__Conexion's log table: one row a change).
 CREATE TABLE G_Maestros (
-    Maestro varchar(30) NOT NULL,
+    Maestro varchar(30),
     Sistema bit,
     Crear int,
     Anular int,
@@ -23,7 +24,14 @@ CREATE TABLE G_Maestros (
     Total int,
     Frecuencia float,
     Ultimo datetime,
-    PRIMARY KEY (Maestro)
+    FECHA datetime,
+    ELEMENTO varchar(50),
+    ID varchar(50),
+    ACCION varchar(50),
+    USUARIO_WIN varchar(50),
+    USUARIO varchar(20),
+    MAQUINA varchar(50),
+    OBSERVACION text
 );
 
 CREATE TABLE S_Acceso (

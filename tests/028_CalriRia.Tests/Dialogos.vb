@@ -1,0 +1,42 @@
+''' <summary>
+''' While it lives, closes every modal window: message boxes with the given answer, any other
+''' window with Cancel. The titles and texts it closed are kept in Vistos.
+''' </summary>
+Public Class CerradorDialogos
+    Implements IDisposable
+    Private ReadOnly _t As New Timer With {.Interval = 150}
+    Public Property Respuesta As DialogResult = DialogResult.OK
+    Public ReadOnly Vistos As New List(Of String)
+
+    Public Sub New()
+        AddHandler _t.Tick, AddressOf Cerrar
+        _t.Start()
+        AddHandler Application.ThreadException, AddressOf Excepcion
+    End Sub
+
+    Private Sub Excepcion(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        Vistos.Add(e.Exception.ToString)
+    End Sub
+
+    Private Sub Cerrar(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.Modal Then Continue For
+            Dim campo = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Vistos.Add(f.Text & ": " & If(campo IsNot Nothing, CStr(campo.GetValue(f)), String.Join(" ", Todos(f).Select(Function(c) c.Text))))
+            f.DialogResult = If(f.GetType.Name.Contains("MessageBox"), Respuesta, DialogResult.Cancel)
+            f.Close()
+        Next
+    End Sub
+
+    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n In Todos(h) : Yield n : Next
+        Next
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _t.Dispose()
+        RemoveHandler Application.ThreadException, AddressOf Excepcion
+    End Sub
+End Class
