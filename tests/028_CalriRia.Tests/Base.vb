@@ -32,6 +32,8 @@ Public Class Base
         Assert.True(ident.Autenticar("ADMIN", "admin"))
         Core = New __Core(New __Conexion(Nothing, ident, dbS, Nothing, "G_Maestros", __Listados.__EstructuraListadosStrTrazabilidad(), ""))
         Assert.True(Core.ConectarEmpresa("EMP1"))
+        ' The workstation of this machine in S_Puestos, as 027's start sets it.
+        Core.Puesto = "001"
     End Sub
 
     Private Shared Sub Crear(carpeta As String, nombre As String, ParamArray scripts() As String)
@@ -61,6 +63,12 @@ Public Class Base
         If p IsNot Nothing Then Return p.GetValue(f)
         Return f.GetType().GetField(nombre, bf).GetValue(f)
     End Function
+
+    ' Clicks a control as the mouse does (its Click event).
+    Public Shared Sub Clic(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Pausa(50)
+    End Sub
 
     ' Calls a private method of a form, as its own buttons do.
     Public Shared Function Llamar(f As Object, nombre As String, ParamArray args() As Object) As Object

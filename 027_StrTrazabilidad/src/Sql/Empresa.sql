@@ -468,6 +468,13 @@ CREATE TABLE ELEM_RECEPCION (
     MatVLinea varchar(50),
     NetoDestino decimal(18,4),
     TIPO_PR varchar(20),
+    IdCaja int,
+    IdTorre int,
+    NetoTorre decimal(18,4),
+    TaraPalets decimal(18,4),
+    TipoCaja varchar(20),
+    TaraCajas decimal(18,4),
+    TaraUnidades decimal(18,4),
     PRIMARY KEY (ID)
 );
 

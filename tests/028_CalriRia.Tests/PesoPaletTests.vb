@@ -1,0 +1,40 @@
+' Weighing a pallet (XF_PesoBrutoPalet) on the workstation's TCP scale (the stand-in on 127.0.0.1).
+Public Class PesoPaletTests
+
+    <Fact>
+    Public Sub ElPesoBrutoDelPaletSeLeeDeLaBasculaDelPuestoYSeGraba()
+        Using b As New Base
+            Dim archivo = IO.Path.GetTempFileName()
+            IO.File.WriteAllText(archivo, "512.4")
+            Dim bascula As New BasculaTcp.Bascula(0, archivo)
+            Try
+                b.Sql("DELETE FROM TB_BASCULAS")
+                b.Sql("DELETE FROM TB_BASCULAS_TIPOS")
+                b.Sql("INSERT INTO TB_BASCULAS_TIPOS (Tipo_Bascula, Descripcion, CadenaSolicitud, CaracteresAnular) VALUES ('TCP', 'Báscula TCP', 'P', '')")
+                b.Sql("INSERT INTO TB_BASCULAS (Puesto, Bascula, Nombre, TIPO_BASCULA, Puerto, Configuracion, Milisegundos) VALUES ('001', '1', 'Palets', 'TCP', 0, '127.0.0.1:" & bascula.Puerto & "', 0)")
+                ' A pallet of one box record of 480 kg net, 12 kg of box tares.
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='A1'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PALET) VALUES ('A1', 'Lomo', 'EUR')")
+                b.Sql("DELETE FROM TB_TIPOS_PALET")
+                b.Sql("INSERT INTO TB_TIPOS_PALET (Codigo, Nombre, TARA) VALUES ('EUR', 'Europalet', 25)")
+                b.Sql("DELETE FROM TB_TIPOS_CAJA")
+                b.Sql("INSERT INTO TB_TIPOS_CAJA (Codigo, Nombre, TARA) VALUES ('C5', 'Caja', 0.5)")
+                b.Sql("DELETE FROM ELEM_RECEPCION")
+                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, COD_PALET, NumCajas, TaraCajas, TipoCaja, NumPalets, TaraPalets, TipoPalet, TipoRegistro) VALUES (1, 'A1', 492, 12, 24, '384000000000000017', 24, 12, 'C5', 0, 0, 'EUR', 'PL')")
+                Dim f = b.Mostrar(New XF_PesoBrutoPalet(b.Core, "384000000000000017", XF_PesoBrutoPalet.Acciones.AsignarPesoBruto))
+                Base.Clic(Base.Ctl(f, "BPesoBruto"))
+                Assert.Equal(512.4D, CDec(CType(Base.Ctl(f, "TPesoBruto"), Control).Text))
+                Assert.Empty(b.Dialogos.Vistos)
+                Base.Clic(Base.Ctl(f, "BAceptar"))
+                ' Accepting writes the weighed gross and the tare of boxes and pallet to the pallet's record.
+                Assert.Equal(DialogResult.OK, f.DialogResult)
+                Assert.Equal(512.4D, CDec(b.Valor("SELECT PESO_BRUTO FROM ELEM_RECEPCION")))
+                Assert.Equal(37D, CDec(b.Valor("SELECT TARA FROM ELEM_RECEPCION")))
+            Finally
+                bascula.Parar()
+                IO.File.Delete(archivo)
+            End Try
+        End Using
+    End Sub
+
+End Class
