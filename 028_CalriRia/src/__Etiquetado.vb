@@ -62,6 +62,7 @@ Partial Public Class __Core
                                 "STR" & Me._core.Puesto.ToString & Format(Now, "ss"),
                                 oEtiquetadora.ConfiguracionPuerto, oEtiquetadora.NumeroPuerto,
                                  ChorroTexto, 0, "@<", ">", True)
+                                Bien = Res
 
                                 ' Logging failures are swallowed so they never change the print
                                 ' result.

@@ -7,6 +7,8 @@ Public Class CerradorDialogos
     Private ReadOnly _t As New Timer With {.Interval = 150}
     Public Property Respuesta As DialogResult = DialogResult.OK
     Public ReadOnly Vistos As New List(Of String)
+    ' What the user does in a window of the given type name instead of closing it.
+    Public ReadOnly Acciones As New Dictionary(Of String, Action(Of Form))
 
     Public Sub New()
         AddHandler _t.Tick, AddressOf Cerrar
@@ -21,6 +23,12 @@ Public Class CerradorDialogos
     Private Sub Cerrar(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not f.Modal Then Continue For
+            Dim accion As Action(Of Form) = Nothing
+            If Acciones.TryGetValue(f.GetType.Name, accion) Then
+                Acciones.Remove(f.GetType.Name)
+                accion(f)
+                Continue For
+            End If
             Dim campo = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             Vistos.Add(f.Text & ": " & If(campo IsNot Nothing, CStr(campo.GetValue(f)), String.Join(" ", Todos(f).Select(Function(c) c.Text))))
             f.DialogResult = If(f.GetType.Name.Contains("MessageBox"), Respuesta, DialogResult.Cancel)

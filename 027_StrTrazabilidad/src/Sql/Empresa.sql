@@ -2878,6 +2878,22 @@ CREATE TABLE TB_ETIQUETAS (
     archivo varchar(100),
     Contenido varchar(50),
     UltimoUso datetime,
+    TipoEtiquetadora varchar(20),
+    CH_PRINCIPAL bit,
+    CH_MATANZA bit,
+    CH_PIEZAS bit,
+    CH_PICKING bit,
+    CH_TERCEROS bit,
+    CH_RECEPCION bit,
+    CH_PROD_TERMINADO bit,
+    CH_DIRECCION bit,
+    CH_ARTICULOS bit,
+    CH_DEPOSITO bit,
+    CH_AGRUP_CAJA bit,
+    CH_TICKETS bit,
+    CH_DESPIECE bit,
+    CH_PALETS bit,
+    CH_CAJAE2 bit,
     PRIMARY KEY (COD_ETIQUETA)
 );
 
