@@ -2,7 +2,7 @@ Imports System.IO.Ports
 Imports DevExpress.XtraBars.Alerter
 Imports SL.__DB
 Imports DorraLor.XtraGridManager
-Imports TallaVik.Extensiones
+Imports StrExtensiones.Extensiones
 Imports SL.Datos
 Imports SW
 
@@ -12,8 +12,8 @@ Partial Public Class FMain
 #Region "Cliente tcp/ip"
 
     ' Establecer conexiones TCP/IP
-    Private WithEvents _TcpAgente As PelvaRa.Utils.TcpIp.AgenteEscucha
-    Private WithEvents _ClienteTcp As PelvaRa.Utils.TcpIp.Cliente
+    Private WithEvents _TcpAgente As StrL.Utils.TcpIp.AgenteEscucha
+    Private WithEvents _ClienteTcp As StrL.Utils.TcpIp.Cliente
 
 #End Region
 
@@ -31,7 +31,7 @@ Partial Public Class FMain
 
     Private Sub BConversorValores_Click(sender As Object, e As EventArgs) Handles BConversorValores.Click
         Try
-            Dim F = New PelvaRa.FConversionValores
+            Dim F = New StrL.FConversionValores
             F.Show()
         Catch ex As Exception
             Util.MostrarError(ex)
@@ -138,7 +138,7 @@ Partial Public Class FMain
 
             TInfoEquipo.Text = My.Computer.Name
             TInfoClaveEquipo.Text = SL.Sistema.claveEquipo
-            TWindowsInfoArchivosRutaEnsambladoLormeNia.Text = SL.Sistema.Programa.rutaEnsambladoStrLibrary
+            TWindowsInfoArchivosRutaEnsambladoStrLib.Text = SL.Sistema.Programa.rutaEnsambladoStrLibrary
             TFechaActual.Text = Fecha.sFecha(Now, "d")
             Dim aux As Date = SL.Sistema.ultimaFechaPC
 
@@ -519,7 +519,7 @@ Partial Public Class FMain
         Try
             ' A new __Links instance is built on the current connection for each click.
             ' ComprobarEstructura runs before the menu groups are filled.
-            Dim Links As New PelvaRa.__Links(db)
+            Dim Links As New StrL.__Links(db)
             Links.ComprobarEstructura()
             Links.RellenaMenuGrupos(LinksMenuItem)
             ' The menu is shown only after the groups load without error. A failed connection
@@ -535,7 +535,7 @@ Partial Public Class FMain
         Try
             ' This uses the same order as loading links, with ComprobarEstructura running before
             ' PantallaLista.
-            Dim Links As New PelvaRa.__Links(db)
+            Dim Links As New StrL.__Links(db)
             Links.ComprobarEstructura()
             Links.PantallaLista()
 

@@ -102,10 +102,13 @@ Namespace SL
                 Return _empresa
             End Get
         End Property
-        Public ReadOnly Property Diccionario As SW.__Diccionario
+        Public Property Diccionario As SW.__Diccionario
             Get
                 Return _diccionario
             End Get
+            Set(value As SW.__Diccionario)
+                _diccionario = value
+            End Set
         End Property
         Public ReadOnly Property UsarTiposOracle As Boolean
             Get
