@@ -90,7 +90,7 @@ Friend Class FInsertarRegistros
                 Exit Sub
             End If
 
-            registros = TRegistros.Text
+            registros = String.Join(vbCrLf, TRegistros.Lines)
             If registros = "" Then
                 MsgBox("Registros incorrectos")
                 Exit Sub

@@ -19,7 +19,12 @@ Public Class __Access
             Util.DarMensaje("No existe el archivo" & vbCrLf & archivo)
             Return ""
         End If
-        Dim tipo As Type = Type.GetTypeFromProgID(MotorJet)
+        Dim tipo As Type = Nothing
+        Try
+            tipo = Type.GetTypeFromProgID(MotorJet)
+        Catch ex As NotImplementedException
+            ' Mono has no COM registry.
+        End Try
         If tipo Is Nothing Then
             Util.DarMensaje("El motor de Access (" & MotorJet & ") no está instalado en este equipo")
             Return ""

@@ -19,6 +19,7 @@ Public Class FConversionValores
         Controls.Add(TResultado)
         Controls.Add(TValor)
         Controls.Add(CoTipo)
+        ActiveControl = TValor
         Text = "Conversión de valores"
         ClientSize = New Size(460, 220)
         StartPosition = WF.FormStartPosition.CenterScreen
