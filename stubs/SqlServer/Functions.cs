@@ -152,6 +152,25 @@ namespace SqlServerStandIn
 
         static object Null(object v) => v == null || v is DBNull ? DBNull.Value : null;
 
+        static readonly System.Collections.Generic.Dictionary<string, int> DbIds =
+            new System.Collections.Generic.Dictionary<string, int>(StringComparer.OrdinalIgnoreCase) { { "master", 1 } };
+
+        /// <summary>The number of a database, given in the order the databases are first named (master is 1).</summary>
+        internal static int DbId(string name)
+        {
+            lock (DbIds)
+            {
+                if (!DbIds.TryGetValue(name, out var id)) DbIds[name] = id = DbIds.Count + 1;
+                return id;
+            }
+        }
+
+        [SqliteFunction(Name = "DB_ID", Arguments = 1, FuncType = FunctionType.Scalar)]
+        class DbIdOf : SqliteFunction
+        {
+            public override object Invoke(object[] a) => a[0] == null || a[0] is DBNull ? (object)DBNull.Value : DbId(a[0].ToString());
+        }
+
         [SqliteFunction(Name = "GETDATE", Arguments = 0, FuncType = FunctionType.Scalar)]
         class GetDate : SqliteFunction
         {

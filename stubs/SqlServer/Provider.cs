@@ -11,6 +11,7 @@
 //                <add key="SqlServerStandIn.DataFolder" value="data" /></appSettings>
 // "server=X;database=Y" opens the file Y.db in the data folder (relative to the program's folder;
 // default "data"); the file is created when missing. db..table and db.dbo.table ATTACH the file db.db.
+// master..sysprocesses lists this process's open connections (spid, dbid, dbname; DB_ID numbers databases).
 using System;
 using System.Collections.Generic;
 using System.Configuration;
@@ -88,10 +89,35 @@ namespace SqlServerStandIn
             Inner.Open();
             _attached.Clear();
             SchemaChanged();
+            lock (Sessions) Sessions.Add(this);
+        }
+
+        /// <summary>The open connections of this process: the sessions that master..sysprocesses lists.</summary>
+        static readonly List<StandInConnection> Sessions = new List<StandInConnection>();
+
+        /// <summary>Fills master.sysprocesses with one row a session (spid, dbid, database name) before a statement reads it.</summary>
+        internal void ListSessions()
+        {
+            using (var c = Inner.CreateCommand())
+            {
+                c.CommandText = "DELETE FROM master.sysprocesses";
+                c.ExecuteNonQuery();
+                c.CommandText = "INSERT INTO master.sysprocesses (spid, dbid, dbname) VALUES (@s, @d, @n)";
+                lock (Sessions)
+                    for (int i = 0; i < Sessions.Count; i++)
+                    {
+                        c.Parameters.Clear();
+                        c.Parameters.AddWithValue("@s", i + 1);
+                        c.Parameters.AddWithValue("@d", Functions.DbId(Sessions[i]._database));
+                        c.Parameters.AddWithValue("@n", Sessions[i]._database);
+                        c.ExecuteNonQuery();
+                    }
+            }
         }
 
         public override void Close()
         {
+            lock (Sessions) Sessions.Remove(this);
             Inner?.Close();
             Inner = null;
             Transaction = null;
@@ -125,12 +151,19 @@ namespace SqlServerStandIn
         {
             if (_attached.Contains(database)) return;
             var file = DataFile(database);
-            if (!File.Exists(file)) throw new InvalidOperationException("SQL Server stand-in: database '" + database + "' does not exist (" + file + ")");
+            // With no file of its own, master holds only the server's view of its sessions.
+            var master = !File.Exists(file) && database.Equals("master", StringComparison.OrdinalIgnoreCase);
+            if (!File.Exists(file) && !master) throw new InvalidOperationException("SQL Server stand-in: database '" + database + "' does not exist (" + file + ")");
             using (var c = Inner.CreateCommand())
             {
                 c.CommandText = "ATTACH DATABASE @f AS [" + database + "]";
-                c.Parameters.AddWithValue("@f", file);
+                c.Parameters.AddWithValue("@f", master ? ":memory:" : file);
                 c.ExecuteNonQuery();
+                if (master)
+                {
+                    c.CommandText = "CREATE TABLE master.sysprocesses (spid INTEGER, dbid INTEGER, dbname TEXT)";
+                    c.ExecuteNonQuery();
+                }
             }
             _attached.Add(database);
         }
@@ -262,7 +295,11 @@ namespace SqlServerStandIn
                 t = new TSql(_conn).Translate(_text);
                 if (t[1] == "") _conn.Cache[_text] = t;
             }
-            foreach (var db in t[2].Split(new[] { ';' }, StringSplitOptions.RemoveEmptyEntries)) _conn.Attach(db);
+            foreach (var db in t[2].Split(new[] { ';' }, StringSplitOptions.RemoveEmptyEntries))
+            {
+                _conn.Attach(db);
+                if (db.Equals("master", StringComparison.OrdinalIgnoreCase) && !File.Exists(StandInConnection.DataFile(db))) _conn.ListSessions();
+            }
             ddl = t[1] == "D";
             _inner.Connection = _conn.Inner;
             _inner.Transaction = _conn.Transaction?.Inner;

@@ -13,7 +13,9 @@ Public Class TrabajosTests
         Using f = Principal(db), r As New Respuestas
             Ctl(f, "TEjecutarSql").Text = "UPDATE ARTICULOS SET FAMILIA='IBERICO' WHERE FAMILIA='CERDO'"
             PulsarBoton(f, "TSB_EjecutarSql")
-            Assert.Equal("2 registros afectados", r.Vistos(0))
+            Assert.Equal({"2 registros afectados"}, r.Vistos)
+            ' The sessions on the database: the test's own connection and the window's.
+            Assert.Equal("2", Ctl(f, "LPool").Text)
         End Using
         Assert.Equal("A001,A002", Valores(db, "SELECT Cod_Articulo FROM ARTICULOS WHERE FAMILIA='IBERICO' ORDER BY 1"))
     End Sub
@@ -357,7 +359,7 @@ Public Class TrabajosTests
         Using f = Ventana()
             Dim resultado As String = ""
             Cuando("FCodigosEan", Sub(e)
-                                      Ctl(e, "TCodigo").Text = "841234567890"
+                                      CType(Campo(e, "TCodigo"), TextBox).Text = "841234567890"
                                       resultado = CStr(Campo(e, "LResultado").Text)
                                       e.Close()
                                   End Sub)
