@@ -77,13 +77,15 @@ Partial Public Class Datos
     ''' <summary>
     ''' Replaces each prefijo &amp; COLUMN &amp; sufijo in texto with that column's value in the
     ''' row (or the first row of a table). Dates keep their time only when they have one. With
-    ''' formatoSql the values go in as SQL literals. Unknown names are left as they are.
+    ''' formatoSql the values go in as SQL literals. Unknown names are left as they are. Without a
+    ''' sufijo, a prefijo that opens a brace ("{Snmp:") is closed by "}", any other by itself.
     ''' </summary>
     Public Shared Function ReemplazarCamposEntreTexto(ByRef texto As String, datos As Object,
                                                       Optional tipoConexion As SL.__DB.TiposConexion = SL.__DB.TiposConexion.SqlServer,
-                                                      Optional prefijo As String = "##", Optional sufijo As String = "##",
+                                                      Optional prefijo As String = "##", Optional sufijo As String = Nothing,
                                                       Optional formatoSql As Boolean = False) As Boolean
         If texto Is Nothing Then texto = ""
+        If sufijo Is Nothing Then sufijo = If(prefijo.StartsWith("{"), "}", prefijo)
         Dim dr As DataRow = Nothing
         If TypeOf datos Is DataRow Then
             dr = CType(datos, DataRow)
