@@ -355,7 +355,7 @@ Public Class ClStrSync
                 NumReg = 0
                 For Each Dr1 As DataRow In Tablas.Rows
                     If Dr1 IsNot Nothing Then
-                        If Dr1("TablaPadre").ToString = TablaPadre Then
+                        If Dr1("TablaPadre").ToString.ToUpper = TablaPadre Then
                             NumReg += 1
                             Dim TablaO As String
                             Dim TablaD As String

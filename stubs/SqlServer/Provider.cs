@@ -114,7 +114,8 @@ namespace SqlServerStandIn
         protected override DbTransaction BeginDbTransaction(IsolationLevel isolationLevel)
         {
             if (Transaction != null) throw new InvalidOperationException("SQL Server stand-in: a transaction is already open");
-            Transaction = new StandInTransaction(this, Inner.BeginTransaction(), isolationLevel);
+            // Deferred (BEGIN), as SQL Server takes no lock until a statement touches a table.
+            Transaction = new StandInTransaction(this, Inner.BeginTransaction(IsolationLevel.ReadCommitted), isolationLevel);
             return Transaction;
         }
 

@@ -198,11 +198,11 @@ Namespace SL
                 Next
             End Sub
 
-            ''' <summary>Key columns (comma separated) of the table a query reads.</summary>
-            Public Function DimeClaves(sql As String, Optional indiceTabla As Integer = 0) As String
+            ''' <summary>Key columns of the table a query reads (none when it can't be read).</summary>
+            Public Function DimeClaves(sql As String, Optional indiceTabla As Integer = 0) As String()
                 Dim dt As DataTable = _db.DimeSchemaTable(sql)
-                If dt Is Nothing Then Return ""
-                Return String.Join(",", From r As DataRow In dt.Rows Where __A_Boolean(r("IsKey")) Select n = r("ColumnName").ToString)
+                If dt Is Nothing Then Return New String() {}
+                Return (From r As DataRow In dt.Rows Where __A_Boolean(r("IsKey")) Select n = r("ColumnName").ToString).ToArray
             End Function
 
             ''' <summary>Field definition, as the editing windows use it.</summary>
