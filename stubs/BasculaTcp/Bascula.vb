@@ -1,14 +1,20 @@
-' Stand-in for a weighing scale on TCP (the TCP scales CalriRia reads: a request string, the weight as the
-' answer): a device, not rebuilt. It listens on 127.0.0.1; each request that arrives is answered with the
-' weight on the platform, which is the number written in the weight file (0 when the file is missing or
-' holds no number), in kg with two decimals. Start: BasculaTcp.exe [port] [weight file] (5031, peso.txt).
+' Stand-in for a weighing scale on TCP (a device, not rebuilt): the scales of TIPO_BASCULA TCP..TCP9
+' that CalriRia's __BasculaActual.LeerPeso asks for their weight. It listens on 127.0.0.1; each
+' request that arrives (the scale type's CadenaSolicitud, by default Chr(1) "q%" CR LF) is answered
+' with the weight on the platform in kg, as text with "." for decimals ("12.50"), on the same
+' connection. While the weight is unstable the answer carries a "?" before the number, which
+' LeerPeso reads as no number yet and asks again until SegundosEsperaPesoEstable has passed.
+' The weight and its state are what its operator sets: on the command line,
+' BasculaTcp.exe [port] [weight] [I] (port 5031 by default), and then by lines typed on stdin with
+' the same words: a number is the weight in kg, I unstable, S stable.
 Public Class Bascula
+    Public Property Peso As Decimal
+    Public Property Inestable As Boolean
     Public ReadOnly Puerto As Integer
-    Public ReadOnly ArchivoPeso As String
     Private ReadOnly _Escucha As System.Net.Sockets.TcpListener
 
-    Public Sub New(ByVal Puerto As Integer, ByVal ArchivoPeso As String)
-        Me.ArchivoPeso = ArchivoPeso
+    ''' <summary>Starts listening on 127.0.0.1:Puerto (0: a free port, then in Puerto).</summary>
+    Public Sub New(ByVal Puerto As Integer)
         _Escucha = New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, Puerto)
         _Escucha.Start()
         Me.Puerto = CType(_Escucha.LocalEndpoint, System.Net.IPEndPoint).Port
@@ -20,15 +26,26 @@ Public Class Bascula
         _Escucha.Stop()
     End Sub
 
-    ''' <summary>The weight on the platform: the number in the weight file, 0 without one.</summary>
-    Public Function Peso() As Decimal
-        Try
-            Dim Texto = System.IO.File.ReadAllText(ArchivoPeso).Trim().Replace(",", ".")
+    ''' <summary>Takes the words of a control line: a number (kg), I or S.</summary>
+    Public Sub Ajustar(ByVal Linea As String)
+        For Each Palabra In Linea.Split({" "c, vbTab(0)}, StringSplitOptions.RemoveEmptyEntries)
             Dim Valor As Decimal
-            If Decimal.TryParse(Texto, Globalization.NumberStyles.Number, Globalization.CultureInfo.InvariantCulture, Valor) Then Return Valor
-        Catch ex As System.IO.IOException
-        End Try
-        Return 0
+            Select Case Palabra.ToUpperInvariant()
+                Case "I" : Inestable = True
+                Case "S" : Inestable = False
+                Case Else
+                    If Decimal.TryParse(Palabra.Replace(","c, "."c), Globalization.NumberStyles.Number, Globalization.CultureInfo.InvariantCulture, Valor) Then
+                        Peso = Valor
+                    Else
+                        Console.WriteLine("? {0}: un peso en kg, I (inestable) o S (estable)", Palabra)
+                    End If
+            End Select
+        Next
+    End Sub
+
+    ''' <summary>The answer to a weight request: the weight in kg, after "?" while unstable.</summary>
+    Public Function Respuesta() As String
+        Return If(Inestable, "?", "") & Peso.ToString(Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Private Sub Aceptar()
@@ -51,10 +68,10 @@ Public Class Bascula
                 Do
                     Dim N = Flujo.Read(Bufer, 0, Bufer.Length)
                     If N = 0 Then Exit Do
-                    Dim Respuesta = Peso().ToString("0.00", Globalization.CultureInfo.InvariantCulture)
-                    Dim Datos = System.Text.Encoding.ASCII.GetBytes(Respuesta)
+                    Dim Texto = Respuesta()
+                    Dim Datos = System.Text.Encoding.ASCII.GetBytes(Texto)
                     Flujo.Write(Datos, 0, Datos.Length)
-                    Console.WriteLine("petición de {0} bytes: {1} kg", N, Respuesta)
+                    Console.WriteLine("petición {0} -> {1}", BitConverter.ToString(Bufer, 0, N), Texto)
                 Loop
             Catch ex As System.IO.IOException
                 ' The client went away.
@@ -65,8 +82,16 @@ End Class
 
 Module Programa
     Sub Main(ByVal Args() As String)
-        Dim Servidor As New Bascula(If(Args.Length > 0, CInt(Args(0)), 5031), If(Args.Length > 1, Args(1), "peso.txt"))
-        Console.WriteLine("Báscula TCP (stand-in) en 127.0.0.1:{0}, peso en {1}", Servidor.Puerto, Servidor.ArchivoPeso)
-        System.Threading.Thread.Sleep(System.Threading.Timeout.Infinite)
+        Dim Servidor As New Bascula(If(Args.Length > 0, CInt(Args(0)), 5031))
+        Servidor.Ajustar(String.Join(" ", Args.Skip(1)))
+        Console.WriteLine("Báscula TCP (stand-in) en 127.0.0.1:{0}; escriba un peso en kg, I o S", Servidor.Puerto)
+        Do
+            Dim Linea = Console.ReadLine()
+            If Linea Is Nothing Then
+                System.Threading.Thread.Sleep(System.Threading.Timeout.Infinite)
+            End If
+            Servidor.Ajustar(Linea)
+            Console.WriteLine("peso {0} kg{1}", Servidor.Peso, If(Servidor.Inestable, ", inestable", ""))
+        Loop
     End Sub
 End Module

@@ -1,6 +1,8 @@
-' Stand-in for a label printer fed on raw TCP (Conexion_SPA "T"): a device, not rebuilt. It listens on
-' 127.0.0.1 and writes what each connection sends, up to its close, to one file in the folder, in the
-' order the labels arrive (etiqueta_0001.txt, ...), one byte per character as the printer gets them.
+' Stand-in for a label printer fed on raw TCP (a device, not rebuilt): the printers of CONEXION_SPA "T"
+' to which CalriRia's __Etiquetado sends a label (connect, send the label text, close; no answer is
+' read). It listens on 127.0.0.1 and writes what each connection sends, up to its close, to one file
+' in the folder, in the order the labels arrive (etiqueta_0001.txt, ..., after those already there),
+' one byte per character as the printer gets them.
 ' Start: EtiquetadoraTcp.exe [port] [folder] (9100, etiquetas).
 Public Class Etiquetadora
     Public ReadOnly Puerto As Integer
@@ -11,6 +13,8 @@ Public Class Etiquetadora
     Public Sub New(ByVal Puerto As Integer, ByVal Carpeta As String)
         Me.Carpeta = Carpeta
         System.IO.Directory.CreateDirectory(Carpeta)
+        ' Numbering goes on after the labels of an earlier run, which stay.
+        _Numero = System.IO.Directory.GetFiles(Carpeta, "etiqueta_*.txt").Length
         _Escucha = New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, Puerto)
         _Escucha.Start()
         Me.Puerto = CType(_Escucha.LocalEndpoint, System.Net.IPEndPoint).Port
