@@ -5,3 +5,11 @@
 
 -- The delegation that T_Empresas.DelegacionDefecto names.
 INSERT INTO TB_DELEGACIONES (Empresa, Delegacion, Nombre_Delega, FechaCrea) VALUES ('EMP1', '01', 'Delegación 1', GETDATE());
+
+-- Workstation 001's devices on this machine: a TCP scale (stubs/BasculaTcp, port 5031), a Dibal
+-- display (stubs/DibalScale, port 1024) and a TCP label printer (stubs/EtiquetadoraTcp, port 9100).
+INSERT INTO TB_BASCULAS_TIPOS (Tipo_Bascula, Descripcion, CadenaSolicitud, CaracteresAnular, SegundosEsperaPesoEstable) VALUES ('TCP', 'Báscula TCP', '', '', 3);
+INSERT INTO TB_BASCULAS_TIPOS (Tipo_Bascula, Descripcion, CadenaSolicitud, SegundosEsperaPesoEstable) VALUES ('DIBAL', 'Visor Dibal', 'PROTCOM', 0);
+INSERT INTO TB_BASCULAS (Puesto, Bascula, Nombre, TIPO_BASCULA, Puerto, Configuracion) VALUES ('001', '1', 'Báscula TCP', 'TCP', 5031, '127.0.0.1');
+INSERT INTO TB_BASCULAS (Puesto, Bascula, Nombre, TIPO_BASCULA, Puerto, Configuracion) VALUES ('001', '2', 'Visor Dibal', 'DIBAL', 1024, '127.0.0.1');
+INSERT INTO TB_ETIQ_PUESTOS (Puesto, Numero, Descripcion, TIPO, Serie_Puerto, SERIE_CONF, CONEXION_SPA) VALUES ('001', 1, 'Etiquetadora TCP', 'ZEBRA', '9100', '127.0.0.1', 'T');
