@@ -4051,6 +4051,8 @@ CREATE TABLE UT_ProcesoArchivosVar (
     PRIMARY KEY (Proceso, Variable)
 );
 
+-- Sistema.sql holds the same table: where one database takes both scripts (024 ValroLio), one copy.
+DROP TABLE IF EXISTS UT_ReglasGrid;
 CREATE TABLE UT_ReglasGrid (
     Regla varchar(50),
     columna varchar(50),
