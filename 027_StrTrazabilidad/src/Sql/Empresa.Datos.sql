@@ -16,3 +16,11 @@ VALUES ('EUR', 'Euro', 'EUR', '978', 'EUR', '#,###,##0.00', '#,###,##0.00', 166.
 -- The operation types the documents take by default: national sales (VNAC) and purchases.
 INSERT INTO D_Tipos_Operacion (TipOp, Descripcion, R_S, LLEVA_IVA, LLEVA_RE) VALUES ('VNAC', 'Ventas nacionales', 'R', 1, 0);
 INSERT INTO D_Tipos_Operacion (TipOp, Descripcion, R_S, LLEVA_IVA, LLEVA_RE) VALUES ('CNAC', 'Compras nacionales', 'S', 1, 0);
+
+-- Workstation 001's devices on this machine: a TCP scale (stubs/BasculaTcp, port 5031), a Dibal
+-- display (stubs/DibalScale, port 1024) and a TCP label printer (stubs/EtiquetadoraTcp, port 9100).
+INSERT INTO TB_BASCULAS_TIPOS (Tipo_Bascula, Descripcion, CadenaSolicitud, CaracteresAnular, SegundosEsperaPesoEstable) VALUES ('TCP', 'Báscula TCP', '', '', 3);
+INSERT INTO TB_BASCULAS_TIPOS (Tipo_Bascula, Descripcion, CadenaSolicitud, SegundosEsperaPesoEstable) VALUES ('DIBAL', 'Visor Dibal', 'PROTCOM', 0);
+INSERT INTO TB_BASCULAS (Puesto, Bascula, Nombre, TIPO_BASCULA, Puerto, Configuracion) VALUES ('001', '1', 'Báscula TCP', 'TCP', 5031, '127.0.0.1');
+INSERT INTO TB_BASCULAS (Puesto, Bascula, Nombre, TIPO_BASCULA, Puerto, Configuracion) VALUES ('001', '2', 'Visor Dibal', 'DIBAL', 1024, '127.0.0.1');
+INSERT INTO TB_ETIQ_PUESTOS (Puesto, Numero, Descripcion, TIPO, Serie_Puerto, SERIE_CONF, CONEXION_SPA) VALUES ('001', 1, 'Etiquetadora TCP', 'ZEBRA', '9100', '127.0.0.1', 'T');
