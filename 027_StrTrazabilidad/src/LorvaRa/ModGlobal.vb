@@ -18,6 +18,11 @@ Module ModGlobal
 
   Public _ST As __StrTrazabilidad
   Public _Sesion As StrTrazabilidad.StrT.Sesion
+  Public ReadOnly Property ST As __StrTrazabilidad
+    Get
+      Return _ST
+    End Get
+  End Property
 
   Public Gl_FinalizarAlCerrar As Boolean
 

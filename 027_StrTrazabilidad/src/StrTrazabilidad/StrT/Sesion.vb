@@ -28,7 +28,7 @@ Public Class Sesion
     Public Property UltimoEstado_Variables() As String
     Public Property UltimoEstado_Form() As Form
     Public Property OmitirGrabarLog() As Boolean
-    Friend ReadOnly Property Db() As __DB
+    Friend Shared ReadOnly Property Db() As __DB
         Get
             ' Returns Nothing when no core is loaded. Callers such as DiccionarioEmpresa read from
             ' it directly.
