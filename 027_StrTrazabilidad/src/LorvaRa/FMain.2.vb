@@ -72,7 +72,7 @@ Partial Public Class FMain
         Try
 
             ' The typed Nothing picks the overload that takes a Form, so no owner is set.
-            _Sesion.MRP._Formulas.WinPantallaMaestro(CType(Nothing, Form))
+            _Sesion.MRP._Formulas.WinPantallaMaestro(CType(Nothing, System.Windows.Forms.Form))
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try
@@ -343,7 +343,7 @@ Partial Public Class FMain
 
     Private Sub DiagramasMenuItem_Click(sender As Object, e As EventArgs)
         Try
-            Dim F As Form = New StrDiagram.FrmDiagrama()
+            Dim F As System.Windows.Forms.Form = New StrDiagram.FrmDiagrama()
             F.ShowDialog()
         Catch ex As Exception
             SW.Util.MostrarError(ex)
@@ -352,7 +352,7 @@ Partial Public Class FMain
 
     Private Sub StrTextMenuItem_Click(sender As Object, e As EventArgs)
         Try
-            Dim F As Form = New StrText.FrmStrText
+            Dim F As System.Windows.Forms.Form = New StrText.FrmStrText
             F.ShowDialog()
         Catch ex As Exception
             SW.Util.MostrarError(ex)
@@ -362,7 +362,7 @@ Partial Public Class FMain
     Private Sub StrOfficeMenuItem_Click(sender As Object, e As EventArgs)
         Try
 
-            Dim F As Form = New StrOffice.FrmMain
+            Dim F As System.Windows.Forms.Form = New StrOffice.FrmMain
             F.Show()
         Catch ex As Exception
             SW.Util.MostrarError(ex)

@@ -9,7 +9,7 @@ Imports DevExpress.XtraLayout.Customization
 
 Namespace StrTrazabilidad
 Partial Friend Class FAlbCEditar
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
 #Region "Metodos Varios"
     ''' <summary>

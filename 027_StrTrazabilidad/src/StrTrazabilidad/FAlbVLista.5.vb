@@ -76,7 +76,7 @@ Partial Public Class FAlbVLista
         Dim Prefijo As String
         Try
             Try
-                CodPedido = Datos.Grid.Actual(_StrGrid)
+                CodPedido = StrT.Datos.Grid.Actual(_StrGrid)
                 If CodPedido <> "" Then
                     Prefijo = _ST.Core.ParametroConfiguracion("AlbVPrefijoDocs")
                     ' Falls back to the "PV" prefix when no document prefix is configured.

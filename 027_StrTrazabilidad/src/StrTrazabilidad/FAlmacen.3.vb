@@ -7,7 +7,7 @@ Imports CalriRia
 
 Namespace StrTrazabilidad
 Partial Public Class FAlmacen
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
     Private Function DimeSqlLista(EsPT As Boolean, Tipo_RTG As String, ByRef PropColumnas As PropiedadesColumnas(), Optional OmitirOrder As Boolean = False) As String
         Try

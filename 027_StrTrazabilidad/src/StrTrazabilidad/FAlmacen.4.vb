@@ -108,19 +108,19 @@ Partial Public Class FAlmacen
                     For Each DR As DataRow In DT.Rows
                         If DR.Item(0).ToString = CodProducto Then
                             ' SUMAR LOS PT CON MP
-                            DR.Item(2) = __DB.__A_Double(D2R.Item(2)) + __DB.__A_Double(DR.Item(2))
-                            DR.Item(3) = __DB.__A_Double(D2R.Item(3)) + __DB.__A_Double(DR.Item(3))
-                            DR.Item(4) = __DB.__A_Double(D2R.Item(4)) + __DB.__A_Double(DR.Item(4))
-                            DR.Item(_ColCantidad) = __DB.__A_Double(D2R.Item(_ColCantidad)) + __DB.__A_Double(DR.Item(_ColCantidad))
-                            Dim VC As Double = __DB.__A_Double(DR.Item(_ColImpCompra))
-                            Dim VC2 As Double = __DB.__A_Double(D2R.Item(_ColImpCompra))
+                            DR.Item(2) = SW.__DB.__A_Double(D2R.Item(2)) + SW.__DB.__A_Double(DR.Item(2))
+                            DR.Item(3) = SW.__DB.__A_Double(D2R.Item(3)) + SW.__DB.__A_Double(DR.Item(3))
+                            DR.Item(4) = SW.__DB.__A_Double(D2R.Item(4)) + SW.__DB.__A_Double(DR.Item(4))
+                            DR.Item(_ColCantidad) = SW.__DB.__A_Double(D2R.Item(_ColCantidad)) + SW.__DB.__A_Double(DR.Item(_ColCantidad))
+                            Dim VC As Double = SW.__DB.__A_Double(DR.Item(_ColImpCompra))
+                            Dim VC2 As Double = SW.__DB.__A_Double(D2R.Item(_ColImpCompra))
                             DR.Item(_ColImpCompra) = VC + VC2
-                            DR.Item(_ColImpVenta) = __DB.__A_Double(D2R.Item(_ColImpVenta)) + __DB.__A_Double(DR.Item(_ColImpVenta))
+                            DR.Item(_ColImpVenta) = SW.__DB.__A_Double(D2R.Item(_ColImpVenta)) + SW.__DB.__A_Double(DR.Item(_ColImpVenta))
 
                             ' Unit prices are recalculated from the summed totals rather than
                             ' summed. The unit column must sit just before its amount column.
                             ' Example: VC 150 + 50 = 200 over quantity 80 gives CU 2.50.
-                            Dim Cantidad As Double = __DB.__A_Double(DR.Item(_ColCantidad))
+                            Dim Cantidad As Double = SW.__DB.__A_Double(DR.Item(_ColCantidad))
                             ' With zero total quantity no unit price can be derived, so units and
                             ' amounts are blanked instead of dividing by zero.
                             If Cantidad = 0 Then
@@ -130,18 +130,18 @@ Partial Public Class FAlmacen
                                 DR.Item(_ColImpVenta) = System.DBNull.Value 'VV
                             Else
                                 ' A zero total is printed as blank rather than 0.00.
-                                If __DB.__A_Double(DR.Item(_ColImpCompra)) = 0 Then
+                                If SW.__DB.__A_Double(DR.Item(_ColImpCompra)) = 0 Then
                                     DR.Item(_ColImpCompra - 1) = System.DBNull.Value 'CU
                                     DR.Item(_ColImpCompra) = System.DBNull.Value 'VC
                                 Else
                                     ' = VC / cantidad 
-                                    DR.Item(_ColImpCompra - 1) = CDbl(Format(__DB.__A_Double(DR.Item(_ColImpCompra)) / Cantidad, "0.00")) 'CU
+                                    DR.Item(_ColImpCompra - 1) = CDbl(Format(SW.__DB.__A_Double(DR.Item(_ColImpCompra)) / Cantidad, "0.00")) 'CU
                                 End If
-                                If __DB.__A_Double(DR.Item(_ColImpVenta)) = 0 Then
+                                If SW.__DB.__A_Double(DR.Item(_ColImpVenta)) = 0 Then
                                     DR.Item(_ColImpVenta - 1) = System.DBNull.Value
                                     DR.Item(_ColImpVenta) = System.DBNull.Value
                                 Else
-                                    DR.Item(_ColImpVenta - 1) = CDbl(Format(__DB.__A_Double(DR.Item(_ColImpVenta)) / Cantidad, "0.00"))
+                                    DR.Item(_ColImpVenta - 1) = CDbl(Format(SW.__DB.__A_Double(DR.Item(_ColImpVenta)) / Cantidad, "0.00"))
                                 End If
                             End If
 

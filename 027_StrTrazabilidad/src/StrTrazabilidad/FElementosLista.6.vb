@@ -604,7 +604,7 @@ Partial Public Class FElementosLista
 
 
     Private Sub BCliente_Click(sender As Object, e As EventArgs) Handles BCliente.Click
-        Terceros.SeleccionarTercerosPorTipo(TCliente, "C")
+        StrT.Datos.Terceros.SeleccionarTercerosPorTipo(TCliente, "C")
     End Sub
 End Class
 

@@ -7,7 +7,7 @@ Imports SW
 
 Namespace LorvaRa
 Partial Public Class FMain
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
     ' ------------------------------------------------------------------------------------
     ' Definiciones de opciones de menú

@@ -1210,11 +1210,11 @@ Public Class FMatanzaPorcinoPesaje
     End Sub
 
     Private Sub CoTara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CoTara.KeyPress
-        __Eventos.KeyPress_CorrigeComa(e)
+        SW.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
     Private Sub TBruto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TPesoBruto.KeyPress
-        __Eventos.KeyPress_CorrigeComa(e)
+        SW.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
     Private Sub LActualClasificacion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LActualClasificacion.Click

@@ -13,7 +13,7 @@ Imports StrTrazabilidad.StrT.Aspect
 Imports StrTrazabilidad.StrT.Operaciones
 Namespace StrTrazabilidad
 Partial Friend Class FOpPesaje
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
     Public Function SeleccionarOrdenProduccion() As Boolean
         ' Only piece and finished-goods weighing use production orders, and only when

@@ -16,7 +16,7 @@ Public Class FTarifasIncrementos
             _Eventos.Enter_SelectAll(Me)
             __Eventos.ColocarEventosSeleccionarF12(TFecha)
             __Eventos.ColocarEventosSeleccionarF12(TArticulo)
-            Datos.Articulos.menuContextual(TArticulo)
+            StrT.Datos.Articulos.menuContextual(TArticulo)
             __Eventos.ColocarEventosSeleccionarF12(TTarifa)
             ' A nonzero configuration value makes the fixed amount the default. Otherwise the
             ' percentage option checked in the designer stays selected.
@@ -39,11 +39,11 @@ Public Class FTarifasIncrementos
     End Sub
 
     Private Sub BArticulo_Click(sender As Object, e As EventArgs) Handles BArticulo.Click
-        Datos.Articulos.Seleccionar(TArticulo, True, "", "", False, "COD_ARTICULO,NOMBRE", "COD_ARTICULO,NOMBRE", "COD_ARTICULO", False)
+        StrT.Datos.Articulos.Seleccionar(TArticulo, True, "", "", False, "COD_ARTICULO,NOMBRE", "COD_ARTICULO,NOMBRE", "COD_ARTICULO", False)
     End Sub
 
     Private Sub BTarifa_Click(sender As Object, e As EventArgs) Handles BTarifa.Click
-        Datos.Tarifas.Seleccionar(TTarifa, True, "", "Seleccione tarifa", "")
+        StrT.Datos.Tarifas.Seleccionar(TTarifa, True, "", "Seleccione tarifa", "")
     End Sub
 
     Private Sub TPrecio_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TPrecio.KeyPress
@@ -123,7 +123,7 @@ Public Class FTarifasIncrementos
                         ' 10.00 + 5 gives 15.00.
                         dPrecioNuevo = dPrecio * (1 + dIncremento / 100)
                     End If
-                    Dim iOk As Integer = Datos.Tarifas.NuevaLinea(sTarifa1, sArticulo1, dPrecioNuevo, sDivisa, dtFecha, sEstado, sP_MARCA, dPesoMayor, dUdsMayor, bOferta, iOrden_IMPR, sOPERACION, TContrato.Text, sOBS_LINEA, sFbaja, dPrecio, dIncremento)
+                    Dim iOk As Integer = StrT.Datos.Tarifas.NuevaLinea(sTarifa1, sArticulo1, dPrecioNuevo, sDivisa, dtFecha, sEstado, sP_MARCA, dPesoMayor, dUdsMayor, bOferta, iOrden_IMPR, sOPERACION, TContrato.Text, sOBS_LINEA, sFbaja, dPrecio, dIncremento)
                     If iOk > 0 Then
                         ' The old line is closed on the effective date only after NuevaLinea
                         ' returns a positive result. It is matched by company, price list, item

@@ -1242,7 +1242,7 @@ Public Class __GraficoTrazabilidadDocs
         End Sub
         Private Sub Rol_Click(sender As Object, e As EventArgs)
             Try
-                Dim ven As Form
+                Dim ven As System.Windows.Forms.Form
                 Select Case TipoDoc
                     Case TiposDoc.RolMP
                         ven = Nothing

@@ -9,6 +9,7 @@ Partial Public Class Doc
             Private Shared ContraPartidaCliente As String
 
             Private Shared LeidaVariableConfigura As Boolean
+            Private Const Cero As Double = 0
 
             Public Shared Function Exportar(ByVal NumeroArchivo As Integer, ByRef TablaCab As String, ByRef CodFra As String, ByRef Asiento As Integer, ByRef TipoCont As Integer, ByVal FLista As SW.FListaMensajes) As Boolean
                 Dim Ok As Boolean

@@ -133,7 +133,7 @@ Partial Public Class Datos
             Clasificadores = New __Clasificadores(Conexion)
         End Sub
 
-        Public Function WinPantallaOperaciones(Optional ByVal frmPadre As Form = Nothing) As Boolean
+        Public Function WinPantallaOperaciones(Optional ByVal frmPadre As System.Windows.Forms.Form = Nothing) As Boolean
             Try
                 Dim Fr As New FrmOperaciones(_ST.Core)
                 ' With no parent the window is modal. With a parent it opens as a non-modal MDI

@@ -213,7 +213,7 @@ Namespace StrTrazabilidad.StrT
 
             Public Class PorSaldos
 
-                Public Shared Function PantallaStock(ByRef VentanaPadre As Form) As Boolean
+                Public Shared Function PantallaStock(ByRef VentanaPadre As System.Windows.Forms.Form) As Boolean
                     Try
                         If _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "ACCESO_ALMACEN", True) Then
                             If Not SW.Form.MDI.EstaCargado(VentanaPadre, "STOCK_SALDOS", True) Then
@@ -248,7 +248,7 @@ Namespace StrTrazabilidad.StrT
                 ''' <summary>
                 ''' LISTADO DE UBICACIONES MECALUX
                 ''' </summary>
-                Public Shared Function PantallaLista(ByRef VentanaPadre As Form) As Boolean
+                Public Shared Function PantallaLista(ByRef VentanaPadre As System.Windows.Forms.Form) As Boolean
                     Dim ListaUbicaciones As String = _ST.Core.ParametroConfiguracion("AlmMecaUbicaLista") 'VARIAS SEPARADAS POR ";"
                     If ListaUbicaciones = "" Then ListaUbicaciones = "MECA;MECA_E"
                     Almacen.PantallaLista(VentanaPadre, ListaUbicaciones)

@@ -193,7 +193,7 @@ Partial Public Class Datos
 
     Public Class Despieces
 
-      Public Shared Function PantallaDefinir(VentanaPadre As Form, Optional FinalizarAlCerrar As Boolean = False) As Boolean
+      Public Shared Function PantallaDefinir(VentanaPadre As System.Windows.Forms.Form, Optional FinalizarAlCerrar As Boolean = False) As Boolean
         Try
           Dim Dp As New FDespieces
           Dp.FinalizarAlCerrar = FinalizarAlCerrar

@@ -262,11 +262,11 @@ Partial Public Class Doc
 
                                         Dim drTercero As DataRow = _Sesion.Db.DimeDataRow("SELECT * FROM " & _ST.Core.Empresa.TablaTerceros & " WHERE COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(codTercero))
 
-                                        Datos.ReemplazarCamposEntreTexto(PlantillaPara, drTercero, __DB.TiposConexion.SqlServer, "##", "##", False)
-                                        Datos.ReemplazarCamposEntreTexto(PlantillaCC, drTercero, __DB.TiposConexion.SqlServer, "##", "##", False)
-                                        Datos.ReemplazarCamposEntreTexto(PlantillaCCO, drTercero, __DB.TiposConexion.SqlServer, "##", "##", False)
-                                        Datos.ReemplazarCamposEntreTexto(PlantillaAsunto, drTercero, __DB.TiposConexion.SqlServer, "##", "##", False)
-                                        Datos.ReemplazarCamposEntreTexto(Plantillacuerpo, drTercero, __DB.TiposConexion.SqlServer, "##", "##", False)
+                                        SL.Datos.ReemplazarCamposEntreTexto(PlantillaPara, drTercero, SW.__DB.TiposConexion.SqlServer, "##", "##", False)
+                                        SL.Datos.ReemplazarCamposEntreTexto(PlantillaCC, drTercero, SW.__DB.TiposConexion.SqlServer, "##", "##", False)
+                                        SL.Datos.ReemplazarCamposEntreTexto(PlantillaCCO, drTercero, SW.__DB.TiposConexion.SqlServer, "##", "##", False)
+                                        SL.Datos.ReemplazarCamposEntreTexto(PlantillaAsunto, drTercero, SW.__DB.TiposConexion.SqlServer, "##", "##", False)
+                                        SL.Datos.ReemplazarCamposEntreTexto(Plantillacuerpo, drTercero, SW.__DB.TiposConexion.SqlServer, "##", "##", False)
 
                                         PlantillaPara = _ST.Core.Utilidades.Etiquetado.ReemplazarVariablesGenerales(PlantillaPara, 1)
                                         PlantillaCC = _ST.Core.Utilidades.Etiquetado.ReemplazarVariablesGenerales(PlantillaCC, 1)

@@ -116,7 +116,7 @@ Partial Public Class Doc
 #Region "CTES DE MATANZA"
 
         Public Class Estado
-            Public Shared Function PantallaDefinir(ByVal Padre As Form) As Boolean
+            Public Shared Function PantallaDefinir(ByVal Padre As System.Windows.Forms.Form) As Boolean
                 Try
                     ' Defining states is reserved for the SYSTEM and STR users. For everyone else
                     ' it returns False.
@@ -170,7 +170,7 @@ Partial Public Class Doc
 
         Class EstadoVet
 
-            Public Shared Function PantallaDefinir(ByVal Padre As Form) As Boolean
+            Public Shared Function PantallaDefinir(ByVal Padre As System.Windows.Forms.Form) As Boolean
                 Try
                     If _ST.Usuario <> "SYSTEM" AndAlso _ST.Usuario <> "STR" Then
                         MsgBox("Sólo el usuario STR puede acceder a esta opción")
@@ -203,7 +203,7 @@ Partial Public Class Doc
 
 
         Class Razas
-            Public Shared Function PantallaDefinir(ByVal Padre As Form) As Boolean
+            Public Shared Function PantallaDefinir(ByVal Padre As System.Windows.Forms.Form) As Boolean
                 Try
                     ' Without Matanza_V_Admin the breed screen is never opened.
                     If _ST.Core.Permisos.TienePermisos("Matanza_V_Admin") = False Then Exit Function
@@ -317,7 +317,7 @@ Partial Public Class Doc
                 Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "Incidencia,Descripcion", "MV_IncidenciasEvdebex", "", Condicion, "Incidencia", "Seleccione incidencia", Multiseleccion)
             End Function
 
-            Public Shared Function PantallaDefinir(ByVal Padre As Form) As Boolean
+            Public Shared Function PantallaDefinir(ByVal Padre As System.Windows.Forms.Form) As Boolean
                 Try
                     If _ST.Usuario <> "SYSTEM" AndAlso _ST.Usuario <> "STR" Then
                         MsgBox("Sólo el usuario STR puede acceder a esta opción")
@@ -421,7 +421,7 @@ Partial Public Class Doc
                 Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "Sexo,Descripcion", "MV_Sexos", "", Condicion, "Sexo", "Seleccione sexo", Multiseleccion)
             End Function
 
-            Public Shared Function PantallaDefinir(ByVal Padre As Form) As Boolean
+            Public Shared Function PantallaDefinir(ByVal Padre As System.Windows.Forms.Form) As Boolean
                 Try
                     If _ST.Usuario <> "SYSTEM" AndAlso _ST.Usuario <> "STR" Then
                         MsgBox("Sólo el usuario STR puede acceder a esta opción")

@@ -216,7 +216,7 @@ Namespace StrTrazabilidad.StrT
 
         Public Class Ofertas
 
-            Public Shared Function PantallaNuevo(ByVal EsCompra As Boolean, Optional ByRef FormPadre As Form = Nothing) As Boolean
+            Public Shared Function PantallaNuevo(ByVal EsCompra As Boolean, Optional ByRef FormPadre As System.Windows.Forms.Form = Nothing) As Boolean
                 Try
 
                     Dim Doc As New Doc
@@ -234,7 +234,7 @@ Namespace StrTrazabilidad.StrT
 
             End Function
 
-            Public Shared Function PantallaEditar(ByVal EsCompra As Boolean, ByVal Id As Integer, Optional ByRef FormPadre As Form = Nothing) As Boolean
+            Public Shared Function PantallaEditar(ByVal EsCompra As Boolean, ByVal Id As Integer, Optional ByRef FormPadre As System.Windows.Forms.Form = Nothing) As Boolean
                 Try
 
                     Dim Doc As New Doc
@@ -390,7 +390,7 @@ Namespace StrTrazabilidad.StrT
                 End Try
             End Function
 
-            Public Shared Function MostrarPantallaLista(Optional ByVal FormPadre As Form = Nothing, Optional TipoParte_DFP As String = "D") As Boolean
+            Public Shared Function MostrarPantallaLista(Optional ByVal FormPadre As System.Windows.Forms.Form = Nothing, Optional TipoParte_DFP As String = "D") As Boolean
                 Try
 
                     If _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "ACCESO_TRANSFORMACION") = False Then
@@ -429,7 +429,7 @@ Namespace StrTrazabilidad.StrT
 #Region "PantallasOrigen"
 
             Public Shared Function PantallaNuevo(ByVal EsCompra As Boolean,
-                                                 Optional ByRef FormPadre As Form = Nothing,
+                                                 Optional ByRef FormPadre As System.Windows.Forms.Form = Nothing,
                                                  Optional CodTercero As String = "",
                                                  Optional Fecha As String = "") As Boolean
                 Try
@@ -449,7 +449,7 @@ Namespace StrTrazabilidad.StrT
 
             End Function
 
-            Public Shared Function PantallaEditar(ByVal EsCompra As Boolean, ByVal Id As Integer, Optional ByRef FormPadre As Form = Nothing) As Boolean
+            Public Shared Function PantallaEditar(ByVal EsCompra As Boolean, ByVal Id As Integer, Optional ByRef FormPadre As System.Windows.Forms.Form = Nothing) As Boolean
                 Try
 
                     Dim Doc As New Doc

@@ -272,7 +272,7 @@ Namespace StrTrazabilidad.StrT
             ''' Opens modally when there is no parent, otherwise as an MDI child without waiting. It
             ''' returns True once the form is shown and False on error.
             ''' </summary>
-            Public Shared Function PantallaEtiquetasExpedicion(Optional ByRef Padre As Form = Nothing) As Boolean
+            Public Shared Function PantallaEtiquetasExpedicion(Optional ByRef Padre As System.Windows.Forms.Form = Nothing) As Boolean
                 Try
 
                     Dim flau As New FExpeSalaEti
