@@ -27,6 +27,7 @@ Namespace StrVoz
                 AddHandler _motor.SpeechRecognized, AddressOf Reconocido
             End If
             _motor.RecognizeAsync(If(unaFrase, RecognizeMode.Single, RecognizeMode.Multiple))
+            CambiarEstado(True)
         End Sub
 
         Private Sub Reconocido(sender As Object, e As SpeechRecognizedEventArgs)

@@ -318,7 +318,7 @@ Partial Public Class Doc
                             ' One email goes out per document, separate from the summary email
                             ' sent at the end.
                             If EmailDestinoError <> "" Then
-                                Dim WS As New StrL.WS_STR.WS_StrDatos
+                                Dim WS As New StrTrazabilidad.WS_STR.WS_StrDatos
                                 Dim MailTxt As String
                                 Dim MailTitulo As String
                                 MailTxt = "Se ha importado el albarán " & Id
@@ -477,7 +477,7 @@ Partial Public Class Doc
                                 NO += 1
                             End If
                             If EmailDestinoError <> "" Then
-                                Dim WS As New StrL.WS_STR.WS_StrDatos
+                                Dim WS As New StrTrazabilidad.WS_STR.WS_StrDatos
                                 Dim MailTxt As String
                                 Dim MailTitulo As String
                                 MailTxt = "Se ha importado el albarán de compra " & Id
