@@ -4,7 +4,7 @@ Namespace StrProduccion
     ''' with that production date), opened for the task the start names.
     ''' </summary>
     Public Class FormProduccion
-        Inherits FListaProduccion
+        Inherits FListaDatos
 
         Public Enum AccionesInicio
             Ninguna
@@ -34,7 +34,7 @@ Namespace StrProduccion
 
     ''' <summary>The production report of the day: units, boxes and kilos produced of each article.</summary>
     Public Class FParteProduccion
-        Inherits FListaProduccion
+        Inherits FListaDatos
         Friend ReadOnly StrProduccion As __StrProduccion
 
         Public Sub New(strProduccion As __StrProduccion)

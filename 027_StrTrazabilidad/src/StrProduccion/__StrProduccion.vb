@@ -14,7 +14,7 @@ Namespace StrProduccion
 
         ''' <summary>Decision points: the order of the customers, centres and articles the line serves (P_Ordenacion), </summary>
         Public Function IniciarPuntosDeDecision() As Boolean
-            Using f As New FListaProduccion("Puntos de decisión", "SELECT TipoCliente,cliente,Centro,CodArticulo,Orden FROM P_Ordenacion ORDER BY Orden")
+            Using f As New FListaDatos("Puntos de decisión", "SELECT TipoCliente,cliente,Centro,CodArticulo,Orden FROM P_Ordenacion ORDER BY Orden")
                 f.ShowDialog()
             End Using
             Return True
@@ -22,7 +22,7 @@ Namespace StrProduccion
 
         ''' <summary>The lots queued for the Bizerba labellers (P_LotesEncolados): new queue codes, and the date each was sent.</summary>
         Public Function WinPantallaEncoladoBizerba() As Boolean
-            Using f As New FListaProduccion("Encolado de lotes Bizerba", "SELECT IdEncolado,Encolado,Nombre,FechaEnvio,UsuarioCrea,FechaCrea FROM P_LotesEncolados WHERE FechaAnulacion IS NULL ORDER BY IdEncolado DESC")
+            Using f As New FListaDatos("Encolado de lotes Bizerba", "SELECT IdEncolado,Encolado,Nombre,FechaEnvio,UsuarioCrea,FechaCrea FROM P_LotesEncolados WHERE FechaAnulacion IS NULL ORDER BY IdEncolado DESC")
                 f.Nuevo = Function()
                               Dim cod As String = InputBox("Código de encolado (lote)", "Encolado")
                               If cod = "" Then Return False
@@ -37,7 +37,7 @@ Namespace StrProduccion
 
         ''' <summary>Automatic palletising: the pallets of the day (P_PaletsAut) with their line, customer, article and boxes.</summary>
         Public Function WinPantallaPaletizadoAutomatico() As Boolean
-            Using f As New FListaProduccion("Paletizado automático", "SELECT IdPalet,SSCC,Estado,LineaProduccion,OrdenProd,Cliente,Centro,Plataforma,CodArticulo,NumCajasPrevistas,NumCajasFinales,CajasFaltan,FechaProd FROM P_PaletsAut WHERE FechaProd>=@p0 AND FechaProd<@p1 ORDER BY LineaProduccion,Orden", Today, Today.AddDays(1))
+            Using f As New FListaDatos("Paletizado automático", "SELECT IdPalet,SSCC,Estado,LineaProduccion,OrdenProd,Cliente,Centro,Plataforma,CodArticulo,NumCajasPrevistas,NumCajasFinales,CajasFaltan,FechaProd FROM P_PaletsAut WHERE FechaProd>=@p0 AND FechaProd<@p1 ORDER BY LineaProduccion,Orden", Today, Today.AddDays(1))
                 f.ShowDialog()
             End Using
             Return True
@@ -45,7 +45,7 @@ Namespace StrProduccion
 
         ''' <summary>Raw material plan: the lines of the production orders (P_OrdenProdPt) with the raw material they need and what was produced.</summary>
         Public Function WinPantallaPlanMateriaPrima(Optional padre As Form = Nothing) As Boolean
-            Dim f As New FListaProduccion("Planificación de materia prima", "SELECT OrdenProd,Fase,Linea,CodArticulo,Origen,kgPedido,kgPrevision,kgProd,FechaEntrega,LineaProduccion,Estado FROM P_OrdenProdPt WHERE FechaAnulacion IS NULL ORDER BY FechaEntrega,OrdenProd,Linea")
+            Dim f As New FListaDatos("Planificación de materia prima", "SELECT OrdenProd,Fase,Linea,CodArticulo,Origen,kgPedido,kgPrevision,kgProd,FechaEntrega,LineaProduccion,Estado FROM P_OrdenProdPt WHERE FechaAnulacion IS NULL ORDER BY FechaEntrega,OrdenProd,Linea")
             If padre Is Nothing Then
                 f.ShowDialog()
                 f.Dispose()
@@ -68,40 +68,4 @@ Namespace StrProduccion
         End Function
     End Class
 
-    ''' <summary>A production list: the rows of a query, refreshed on demand; new rows through Nuevo when given.</summary>
-    Public Class FListaProduccion
-        Inherits Form
-        Private ReadOnly _sql As String
-        Private ReadOnly _valores() As Object
-        Friend Nuevo As Func(Of Boolean)
-        Protected ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
-                                                          .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells}
-        Protected ReadOnly Barra As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 34}
-        Private ReadOnly BNuevo As New Button With {.Text = "Nuevo", .AutoSize = True}
-
-        Public Sub New(titulo As String, sql As String, ParamArray valores() As Object)
-            Text = titulo
-            _sql = sql
-            _valores = valores
-            Size = New Size(900, 600)
-            Dim bActualizar As New Button With {.Text = "Actualizar", .AutoSize = True}
-            Dim bCerrar As New Button With {.Text = "Cerrar", .AutoSize = True}
-            AddHandler bActualizar.Click, Sub() Rellenar()
-            AddHandler BNuevo.Click, Sub() If Nuevo() Then Rellenar()
-            AddHandler bCerrar.Click, Sub() Close()
-            Barra.Controls.AddRange({bActualizar, BNuevo, bCerrar})
-            Controls.Add(Grid)
-            Controls.Add(Barra)
-        End Sub
-
-        Protected Overrides Sub OnLoad(e As EventArgs)
-            MyBase.OnLoad(e)
-            BNuevo.Visible = Nuevo IsNot Nothing
-            Rellenar()
-        End Sub
-
-        Friend Sub Rellenar()
-            Grid.DataSource = ConsultaDT(_Sesion.Db, _sql, _valores)
-        End Sub
-    End Class
 End Namespace

@@ -477,7 +477,7 @@ Namespace StrTrazabilidad
 
                     End Try
                     Dim Eq As New Elemento
-                    Dim Log As Logistica = Logistica.NuevaLogistica_CT(_ST.Core, CodArticulo, Tara, PesoKg, 1)
+                    Dim Log As CalriRia.__Logistica = CalriRia.__Logistica.__NuevaLogistica_CT(_ST.Core, CodArticulo, Tara, PesoKg, 1)
                     Eq.AsignarDatosBasicos(Log, "", "Matanza", "Almacen", Fecha, Fecha, Partida, Rango, "0", "", "", 0, 0, "", "", "", "", False)
                     Eq.AsignarDatosCompra(Fecha, Tercero, "", 0, PrecioUd, Partida)
                     Eq.FechaMatanza = Format(Fecha, "d")

@@ -207,6 +207,11 @@ Partial Public Class FElemento
     ''' indexing it before then throws a NullReferenceException.
     ''' </summary>
     Private DatosAsignados() As DatoAsignado
+    ''' <summary>A field of the element and the value assigned to it.</summary>
+    Private Structure DatoAsignado
+        Dim Campo As String
+        Dim Valor As Object
+    End Structure
     ''' <summary>
     ''' This Integer starts at 0 until it is set.
     ''' </summary>

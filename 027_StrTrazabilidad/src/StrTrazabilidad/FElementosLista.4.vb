@@ -65,7 +65,7 @@ Partial Public Class FElementosLista
             _StrGrid = New XtraGridManager(Me.GridControl1, _Sesion.Db, "StrT_Elem", "", "")
 
 
-            Dim ListadoLista As New Listado(_ST.Core.Herramientas.Listados, Me.CoLista, CalriRia.Core.Herramientas.Listados.Tipos.Seleccion, Me.ImprimirMenuItem, AddressOf CorrigeSqlListado, NorsaNia.Listados.TiposMenus.Ninguno, False)
+            Dim ListadoLista As New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados, Me.CoLista, CalriRia.__Core.__Herramientas.__Listados.Tipos.Seleccion, Me.ImprimirMenuItem, AddressOf CorrigeSqlListado, NorsaNia.__Listados.TiposMenus.Ninguno, False)
 
 
             ' Rellenamos el combo de orígenes

@@ -454,7 +454,7 @@ Partial Public Class FMain
     ''' This reference is Nothing until assigned, so it must be checked before any member is called
     ''' on it.
     ''' </summary>
-    Private _FichaUsuarioContenedor As SW.ClFichaContenedor
+    Private _FichaUsuarioContenedor As LorvaRa.ClFichaContenedor
 
     ''' <summary>
     ''' This is Nothing until assigned. Any use before assignment raises a NullReferenceException.

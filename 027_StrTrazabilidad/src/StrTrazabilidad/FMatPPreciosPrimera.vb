@@ -99,7 +99,7 @@ Public Class FMatPPreciosPrimera
             End If
 
             'Ajustar Propiedades de columnas
-            Dim P(12) As PropiedadesColumnas
+            Dim P(12) As LV.PropiedadesColumnas
             For i As Integer = 0 To 12
                 P(i).Columna = i
             Next
@@ -128,7 +128,7 @@ Public Class FMatPPreciosPrimera
     ''' One handler for all four date boxes.
     ''' </summary>
     Private Sub TFecha_0_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TFecha_0.KeyDown, TFecha_1.KeyDown, TFecha_2.KeyDown, TFecha_3.KeyDown
-        UsarFlechasParaFecha(CType(sender, TextBox), e.KeyCode)
+        SW.Form.Control.Text.UsarFlechasParaFecha(CType(sender, TextBox), e.KeyCode)
     End Sub
 
     Private Sub TFecha_0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TFecha_0.TextChanged
@@ -197,7 +197,7 @@ Public Class FMatPPreciosPrimera
             Sql &= " ORDER BY C.COD_TERCERO"
 
             Dim Fr As New SW.FGrDatos
-            Dim P(4) As PropiedadesColumnas
+            Dim P(4) As LV.PropiedadesColumnas
             ' Column numbers follow the SELECT order: 2 ImporteBase, 3 KgCanales, 5
             ' Precio_primera, 6 PrecioTestigo, 7 Diferencia. Keep them in step if the query
             ' changes.

@@ -12,14 +12,14 @@ Friend Class __MRP
     Inherits NorsaNia.__Maestro
 
     Friend WithEvents _MrpLin As __MrpLin
-    Friend WithEvents _Formulas As __Formulas
+    Friend WithEvents _Formulas As CalriRia.__Core.__Empresa.__Formulas
 
     Sub New(ByVal Cnx As __Conexion)
         MyBase.New(Cnx, "MRP", Crear_DD("MRP_Cab", "MRP", "Id", "", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True), "MRP", 300)
         Me.CamposFecha = "Fecha,FechaCalculo"
 
         _MrpLin = New __MrpLin(Cnx)
-        _Formulas = New __Formulas(Cnx)
+        _Formulas = New CalriRia.__Core.__Empresa.__Formulas(_ST.Core)
 
     End Sub
 

@@ -1,4 +1,4 @@
-Imports CalriRia.StrT.Utilidades
+Imports StrTrazabilidad.StrT.Utilidades
 Imports StrProduccion.StrProd
 Imports StrExtensiones
 

@@ -401,7 +401,7 @@ Namespace StrTrazabilidad.StrT
                     ' child tagged PARTES_LISTA, and nothing opens if that child is already
                     ' loaded.
                     If FormPadre Is Nothing Then
-                        Dim F As New StrTrazabilidad.StrT.FPartes
+                        Dim F As New StrTrazabilidad.FPartes
                         F.WindowState = FormWindowState.Maximized
                         F.Tipo_DFP = TipoParte_DFP
                         F.ShowDialog()
@@ -409,7 +409,7 @@ Namespace StrTrazabilidad.StrT
                     Else
                         Dim KeyForm As String = "PARTES_LISTA"
                         If SW.Form.MDI.EstaCargado(FormPadre, KeyForm) = False Then
-                            Dim F As New StrTrazabilidad.StrT.FPartes
+                            Dim F As New StrTrazabilidad.FPartes
                             F.WindowState = FormWindowState.Maximized
                             F.Tag = KeyForm
                             F.MdiParent = FormPadre

@@ -51,10 +51,10 @@ Partial Public Class Doc
                     RespLinea = Linea
                     'Actualizamos solo cajas y peso real
                     Dim PN As String = Format(PesoNeto, ST.Core.FormatoPeso)
-                    Dim Sql_U As String = "UPDATE TB_ALBC_LIN SET UD_REAL=" & Db.SQL.A_Numero(UdsPedidas + Bultos)
-                    Sql_U = Sql_U & ",KG_REAL=" & Db.SQL.A_Numero(Format(KgsPedidos + PN.A_Double, ST.Core.FormatoPeso))
-                    Sql_U = Sql_U & " WHERE COD_PEDIDO=" & Db.SQL.PonComillas(CodPedidoCompra) & " AND NUM_LINEA=" & RespLinea
-                    If Db.EjecutarSql(Sql_U) Then
+                    Dim Sql_U As String = "UPDATE TB_ALBC_LIN SET UD_REAL=" & Sesion.Db.SQL.A_Numero(UdsPedidas + Bultos)
+                    Sql_U = Sql_U & ",KG_REAL=" & Sesion.Db.SQL.A_Numero(Format(KgsPedidos + PN.A_Double, ST.Core.FormatoPeso))
+                    Sql_U = Sql_U & " WHERE COD_PEDIDO=" & Sesion.Db.SQL.PonComillas(CodPedidoCompra) & " AND NUM_LINEA=" & RespLinea
+                    If Sesion.Db.EjecutarSql(Sql_U) Then
                         Resultado = True
                     Else
                         ' On failure Resultado stays False, but the reception element is still
@@ -77,16 +77,16 @@ Partial Public Class Doc
                         VCad(L2, "~")
                         VCad(L2, "~")
                         L2 = Format(L2.A_Double, "") & "-" & RespLinea
-                        Campos_2 = ",LOTE2=" & Db.SQL.PonComillas(L2)
+                        Campos_2 = ",LOTE2=" & Sesion.Db.SQL.PonComillas(L2)
                         'Ampliamos el sql con Lote2Origen
-                        Campos_2 = Campos_2 & ",Lote2Origen=" & Db.SQL.PonComillas(L2)
+                        Campos_2 = Campos_2 & ",Lote2Origen=" & Sesion.Db.SQL.PonComillas(L2)
                     End If
 
                     ' LOTE2 and Lote2Origen always receive the same value.
                     Dim Sql As String = "UPDATE ELEM_RECEPCION SET LinPedidoCompra=" & RespLinea.ToString & Campos_2
-                    Sql = Sql & ",PRECIO_COMPRA=" & Db.SQL.A_Numero(PrecioDoc)
-                    Sql = Sql & " WHERE ID=" & Db.SQL.PonComillas(Id)
-                    Db.EjecutarSql(Sql)
+                    Sql = Sql & ",PRECIO_COMPRA=" & Sesion.Db.SQL.A_Numero(PrecioDoc)
+                    Sql = Sql & " WHERE ID=" & Sesion.Db.SQL.PonComillas(Id)
+                    Sesion.Db.EjecutarSql(Sql)
                 End If
 
                 Return Resultado
@@ -109,9 +109,9 @@ Partial Public Class Doc
 
             Public Shared Function Datarow(codPedido As String, linea As Integer, campos As String) As DataRow
                 Dim Sql As String = "SELECT " & campos & " FROM TB_ALBC_LIN"
-                Sql = Sql & " WHERE COD_PEDIDO=" & Db.SQL.PonComillas(codPedido)
+                Sql = Sql & " WHERE COD_PEDIDO=" & Sesion.Db.SQL.PonComillas(codPedido)
                 Sql = Sql & " AND NUM_LINEA=" & linea.ToString
-                Return Db.DimeDataRow(Sql)
+                Return Sesion.Db.DimeDataRow(Sql)
             End Function
 
             ''' <summary>
@@ -120,9 +120,9 @@ Partial Public Class Doc
             ''' </summary>
             Public Shared Function Datarow(codPedido As String, codArticulo As String, campos As String) As DataRow
                 Dim Sql As String = "SELECT " & campos & " FROM TB_ALBC_LIN"
-                Sql = Sql & " WHERE COD_PEDIDO=" & Db.SQL.PonComillas(codPedido)
-                Sql = Sql & " AND COD_ARTICULO=" & Db.SQL.PonComillas(codArticulo)
-                Dim dt As DataTable = Db.DataTable(Sql)
+                Sql = Sql & " WHERE COD_PEDIDO=" & Sesion.Db.SQL.PonComillas(codPedido)
+                Sql = Sql & " AND COD_ARTICULO=" & Sesion.Db.SQL.PonComillas(codArticulo)
+                Dim dt As DataTable = Sesion.Db.DataTable(Sql)
                 ' Looking up by article needs exactly one line of that article in the order. No
                 ' line and several lines both throw.
                 If dt.Rows.Count = 1 Then
@@ -177,10 +177,10 @@ Partial Public Class Doc
                     ' 0<1 is always true and lets every later condition start with AND.
                     Sql = Sql & " WHERE 0<1"
                     If Filtro_CL <> "" Then Sql = Sql & " And " & Filtro_CL & " "
-                    Sql = Sql & Db.SQL.DimeFiltroSucesivo("L", "COD_ARTICULO", CodArticulo)
+                    Sql = Sql & Sesion.Db.SQL.DimeFiltroSucesivo("L", "COD_ARTICULO", CodArticulo)
                     Sql = Sql & " ORDER BY L.COD_ARTICULO,C.FECHA_ENTREGA DESC,C.COD_TERCERO"
 
-                    MostrarGrid_Listado("Compras de " & CodArticulo & "-" & ST.Core.Empresa.Articulos.DimeNombre(CodArticulo), Sql, , Db, , "StrT_AlbC_Informes", "ComprasUnArticulo")
+                    XtraGridManager.MostrarGrid_Listado("Compras de " & CodArticulo & "-" & ST.Core.Empresa.Articulos.DimeNombre(CodArticulo), Sql, , Sesion.Db, , "StrT_AlbC_Informes", "ComprasUnArticulo")
 
                 Catch ex As Exception
                     MostrarError(ex)
@@ -253,10 +253,10 @@ Partial Public Class Doc
                 Next
 
                 If n > 0 Then
-                    Dim ClPin As PIN = ST.Core.Pin
+                    Dim ClPin As NorsaNia.__PIN = ST.Core.Pin
                     ' Without a PIN handler nothing is signed and no message is shown.
                     If ClPin IsNot Nothing Then
-                        Dim LV As New FListaMensajes
+                        Dim LV As New SW.FListaMensajes
                         ClPin.PantallaFirmarMediantePin("Aprobacion", "PedC", Documentos, Perfil, , LV)
                         Dim NF As Integer = 0
                         For Each d As String In Documentos
@@ -333,7 +333,7 @@ Partial Public Class Doc
 
     Partial Public Class PedV
 
-        Friend Shared Function ExportarSgiRoss(codPedido As String, fLog As FListaMensajes) As Boolean
+        Friend Shared Function ExportarSgiRoss(codPedido As String, fLog As SW.FListaMensajes) As Boolean
             If codPedido <> "" Then
                 'Tipo de delegación
                 Dim Sgi As String = ST.Core.ParametroConfiguracion("AlbVSincroSGI")
@@ -356,7 +356,7 @@ Partial Public Class Doc
                     'Sincronizamos con la plantilla de SGI
                     If SgiDel <> "" Then
                         Dim LDir As New StrSincro.ClSincro
-                        If LDir.EjecutarPlantilla(Db, Db, SgiDel, "C.COD_PEDIDO=" & Db.SQL.PonComillas(codPedido), "", "") Then
+                        If LDir.EjecutarPlantilla(Sesion.Db, Sesion.Db, SgiDel, "C.COD_PEDIDO=" & Sesion.Db.SQL.PonComillas(codPedido), "", "") Then
                             fLog.NuevaLinea("OK: " & codPedido & " - Plantilla:" & SgiDel)
                             OK = True
                         Else
@@ -368,7 +368,7 @@ Partial Public Class Doc
                     'Sincronizamos con la plantilla de ROSS
                     If RossDel <> "" Then
                         Dim LDir As New StrSincro.ClSincro
-                        If LDir.EjecutarPlantilla(Db, Db, RossDel, "C.COD_PEDIDO=" & Db.SQL.PonComillas(codPedido), "", "") Then
+                        If LDir.EjecutarPlantilla(Sesion.Db, Sesion.Db, RossDel, "C.COD_PEDIDO=" & Sesion.Db.SQL.PonComillas(codPedido), "", "") Then
                             fLog.NuevaLinea("OK: " & codPedido & " - Plantilla:" & RossDel)
                             OK = True
                         Else
@@ -408,7 +408,7 @@ Partial Public Class Doc
                 ' to print each order once.
                 Sql = Sql & " ORDER BY " & Orden & ",C.COD_PEDIDO"
 
-                Dim dt As DataTable = Db.DataTable(Sql)
+                Dim dt As DataTable = Sesion.Db.DataTable(Sql)
                 ' No matching orders gives 0.
                 If dt Is Nothing OrElse dt.Rows.Count = 0 Then
                     'No hay datos
@@ -445,7 +445,7 @@ Partial Public Class Doc
 
         Public Shared Function ImportarSAP() As Boolean
             Try
-                Dim LV As New FListaMensajes
+                Dim LV As New SW.FListaMensajes
                 Dim NPed As Integer = 0
                 Dim Archivos As String = FormAbrirArchivo("Archivos a importar", "*.*", "*.*|*.*", True)
                 If Archivos <> "" Then

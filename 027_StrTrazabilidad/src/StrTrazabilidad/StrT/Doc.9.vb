@@ -211,7 +211,7 @@ Namespace StrTrazabilidad.StrT
 			End Function
 			Public Shared Function PantallaGenerarFacturas() As Boolean
 				Try
-					Dim F As New FDepoFact
+					Dim F As FDepoFact = FDepoFact
 					F.ShowDialog()
 					Return True
 				Catch ex As Exception
