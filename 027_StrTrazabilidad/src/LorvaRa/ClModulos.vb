@@ -30,8 +30,8 @@ Public Class ClModulos
             If dt IsNot Nothing Then
                 For Each row As DataRow In dt.Rows
                     Dim modulo = row("Modulo").ToString
-                    Dim codigoactivacion = __A_Integer(row("CodigoActivacion"))
-                    Dim activado = __A_Boolean(row("Activado"))
+                    Dim codigoactivacion = SL.__DB.__A_Integer(row("CodigoActivacion"))
+                    Dim activado = SL.__DB.__A_Boolean(row("Activado"))
                     If activado Then
                         ' Only activated rows are checked. A mismatch switches the module off, and
                         ' rows already off are left unchanged.
@@ -39,7 +39,7 @@ Public Class ClModulos
                             'correcto
                         Else
                             ' Desactivar
-                            Actualizar(__A_Integer(row("IdModulo")), New String() {"Activado"}, New Object() {0})
+                            Actualizar(SL.__DB.__A_Integer(row("IdModulo")), New String() {"Activado"}, New Object() {0})
                         End If
                     End If
                 Next
@@ -98,7 +98,7 @@ Public Class ClModulos
         Dim bResultado As Boolean
         Try
             Dim o = Me.ValorCampo_C("Modulo=" & SQL_EntreComillas(Modulo), "Activado")
-            bResultado = __A_Boolean(o)
+            bResultado = SL.__DB.__A_Boolean(o)
         Catch ex As Exception
             bResultado = False
         End Try

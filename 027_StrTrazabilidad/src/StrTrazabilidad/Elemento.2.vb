@@ -323,9 +323,9 @@ Partial Friend Class Elemento
     Public Property NetoDestino As Double
     Public Property TaraDestino As Double
     Public Property DarMensajesError As Boolean
-    Friend Function AsignarDatosBasicos(logistica_ As CalriRia.__Logistica, Estado As String, Origen As String, Destino As String, FechaOrigen As Date, FechaDestino As Date, OrigenDetalle As String, DestinoDetalle As String, Lote_Origen As String,
-                                     ParteOri As String, ParteDes As String, LineaParteOri As Integer, LineaParteDes As Integer, Id_Inicial As String,
-                                     Lote2 As String, CentroCosteOri As String, CentroCosteDes As String, Provisional As Boolean) As Boolean
+    Friend Function AsignarDatosBasicos(logistica_ As CalriRia.__Logistica, Estado As String, Origen As String, Destino As String, FechaOrigen As Date, FechaDestino As Date, Optional OrigenDetalle As String = "", Optional DestinoDetalle As String = "", Optional Lote_Origen As String = "",
+                                     Optional ParteOri As String = "", Optional ParteDes As String = "", Optional LineaParteOri As Integer = 0, Optional LineaParteDes As Integer = 0, Optional Id_Inicial As String = "",
+                                     Optional Lote2 As String = "", Optional CentroCosteOri As String = "", Optional CentroCosteDes As String = "", Optional Provisional As Boolean = False) As Boolean
         Try
             Logistica = logistica_
             ' A missing article only warns. The method goes on, and the TIPO_PRECIO lookup below

@@ -147,7 +147,7 @@ Partial Class Elemento
     ''' Unlike the other assignment methods, every field here is overwritten even with an empty
     ''' value. Calling it after AsignarDatosParte replaces the PartidaT taken from the part.
     ''' </summary>
-    Public Function AsignarDatosCompra(FechaRec As Date, CodProve As String, CodPedido As String, LinPedido As Integer, PrecioCompra As Double, Optional PartidaT As String = "", Optional Clasificacion As String = "") As Boolean
+    Public Function AsignarDatosCompra(FechaRec As Date, CodProve As String, CodPedido As String, LinPedido As Integer, Optional PrecioCompra As Double = 0, Optional PartidaT As String = "", Optional Clasificacion As String = "") As Boolean
         Try
             mvarFechaRec = FechaRec
             mvarCodProveedor = CodProve

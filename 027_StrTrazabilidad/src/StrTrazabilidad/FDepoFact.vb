@@ -44,6 +44,8 @@ Namespace StrTrazabilidad
         End Sub
 
         Private Sub Generar()
+            ' The invoicing reads the period from the default instance; a window of a derived type gives it its own.
+            If My.Forms.FDepoFact IsNot Me Then My.Forms.FDepoFact.CoPeriodo.SelectedIndex = CoPeriodo.SelectedIndex
             Dim clientes As New List(Of String)
             If TCliente.Text <> "" Then
                 clientes.Add(TCliente.Text)

@@ -31,14 +31,16 @@ Namespace StrTrazabilidad
             Me.Valores = valores
             Size = New Size(900, 600)
             Dim bActualizar As New Button With {.Text = "Actualizar", .AutoSize = True}
+            Dim bImprimir As New Button With {.Text = "Imprimir", .AutoSize = True}
             Dim bCerrar As New Button With {.Text = "Cerrar", .AutoSize = True}
             AddHandler bActualizar.Click, Sub() Rellenar()
+            AddHandler bImprimir.Click, Sub() Imprimir()
             AddHandler BNuevo.Click, Sub() NuevaFila()
             AddHandler BEditar.Click, Sub() EditarFila()
             AddHandler Grid.CellDoubleClick, Sub() EditarFila()
             AddHandler BBorrar.Click, Sub() BorrarFila()
             AddHandler bCerrar.Click, Sub() Close()
-            Barra.Controls.AddRange({bActualizar, BNuevo, BEditar, BBorrar, bCerrar})
+            Barra.Controls.AddRange({bActualizar, BNuevo, BEditar, BBorrar, bImprimir, bCerrar})
             Controls.Add(Grid)
             Controls.Add(LInfo)
             Controls.Add(Barra)
@@ -98,6 +100,31 @@ Namespace StrTrazabilidad
                 Return v?.Row
             End Get
         End Property
+
+        ''' <summary>Prints the list: the title, then the columns and each row, tab separated, one a line.</summary>
+        Public Sub Imprimir()
+            Dim dt = TryCast(Grid.DataSource, DataTable)
+            If dt Is Nothing Then Return
+            Dim lineas As New List(Of String) From {Text, "", String.Join(vbTab, dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))}
+            For Each r As DataRow In dt.Rows
+                lineas.Add(String.Join(vbTab, r.ItemArray.Select(Function(v) Convert.ToString(v))))
+            Next
+            Dim i = 0
+            Using doc As New Drawing.Printing.PrintDocument With {.DocumentName = Text}, f As New Font("Courier New", 8)
+                AddHandler doc.PrintPage, Sub(s, e)
+                                              Dim y = e.MarginBounds.Top
+                                              Do While i < lineas.Count AndAlso y + f.Height < e.MarginBounds.Bottom
+                                                  e.Graphics.DrawString(lineas(i), f, Brushes.Black, e.MarginBounds.Left, y)
+                                                  y += f.Height
+                                                  i += 1
+                                              Loop
+                                              e.HasMorePages = i < lineas.Count
+                                          End Sub
+                Using d As New PrintDialog With {.Document = doc}
+                    If d.ShowDialog(Me) = DialogResult.OK Then doc.Print()
+                End Using
+            End Using
+        End Sub
 
         Private Sub NuevaFila()
             If Nuevo IsNot Nothing Then

@@ -156,7 +156,7 @@ Public Class FOpDuplicarEtiquetas
     Private Sub Tid_KeyDown(sender As Object, e As KeyEventArgs) Handles Tid.KeyDown
         Dim ilEtiquetado As Integer
         Dim slCodigoEtiqueta As String
-        Dim objElemento As CalriRia.Elemento
+        Dim objElemento As Elemento
 
         Dim dlFecha As Date
 

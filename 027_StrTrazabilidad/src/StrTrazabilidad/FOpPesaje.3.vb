@@ -282,7 +282,7 @@ Namespace StrTrazabilidad
                     End If
                 End If
 
-                en.AsignarDatosBasicos(Visor1.Logistica, EstadoActual, CodOrigen, CodDestino, fecha, fecha, CodAlmacen:=SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleOrigen), CodSubAlmacen:=SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleDestino), Lote:=Lote, Loc:=Parte, LoteCompra:=Visor1.Logistica.LineaParte, IdOrigen:=IdDestino, Lote2:=Lote2, CodClasificacion:="", Centro:=_CentroCosteDestino, Provisional:=ChProvisional.Checked)
+                en.AsignarDatosBasicos(Visor1.Logistica, EstadoActual, CodOrigen, CodDestino, fecha, fecha, OrigenDetalle:=SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleOrigen), DestinoDetalle:=SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleDestino), Lote_Origen:=Lote, ParteOri:=Parte, LineaParteOri:=Visor1.Logistica.LineaParte, Id_Inicial:=IdDestino, Lote2:=Lote2, CentroCosteDes:=_CentroCosteDestino, Provisional:=ChProvisional.Checked)
 
                 If Not LCliente.Text = "" Then
                     en.CodCliente = LCliente.Text
@@ -343,7 +343,7 @@ Namespace StrTrazabilidad
                         ' Only goods receipt sets a label count, from N_ETI_RECEPCION. Other
                         ' operations pass 0.
                         NumEtiquetas = SL.__DB.__A_Integer(ST.Core.Empresa.Articulos.ValorCampo(en.Logistica.CodArticulo, "N_ETI_RECEPCION"))
-                        en.AsignarDatosCompra((LFecha.Text), _CodProveedor, _CodPedidoCompra, LineaAlbaran, PartidaT:=_PartidaT, CodClasificacion:=CoClasificacion.Text.Trim)
+                        en.AsignarDatosCompra((LFecha.Text), _CodProveedor, _CodPedidoCompra, LineaAlbaran, PartidaT:=_PartidaT, Clasificacion:=CoClasificacion.Text.Trim)
                     Case TiposOperacion.PT
                         ContadorDespiece = AsignarContadorDespiece(Despiece, codArticulo, en, Cont_ET, CodArticuloCajaProceso)
                         If ContadorDespiece Then
