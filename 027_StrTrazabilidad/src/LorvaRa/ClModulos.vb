@@ -35,7 +35,7 @@ Public Class ClModulos
                     If activado Then
                         ' Only activated rows are checked. A mismatch switches the module off, and
                         ' rows already off are left unchanged.
-                        If codigoactivacion = CodigoActivacion(modulo) Then
+                        If codigoactivacion = Me.CodigoActivacion(modulo) Then
                             'correcto
                         Else
                             ' Desactivar

@@ -45,29 +45,31 @@ Namespace StrTrazabilidad
             Fila("", ChEstado)
             CoEstado.Items.AddRange({"Todos", "F-Facturados", "C-Cerrados"})
             CoEstado.SelectedIndex = 0
-            Dim pagina = Function(titulo As String, ParamArray cs() As Control)
-                             Dim p As New TabPage(titulo)
-                             Dim f As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .WrapContents = True}
-                             f.Controls.AddRange(cs)
-                             p.Controls.Add(f)
-                             Return p
-                         End Function
-            ' Each group of options is its own panel, so its radio buttons exclude only each other.
-            Dim grupo = Function(ParamArray cs() As Control)
-                            Dim g As New FlowLayoutPanel With {.AutoSize = True}
-                            g.Controls.AddRange(cs)
-                            Return g
-                        End Function
             Dim porGama As New RadioButton With {.Text = "Sin gama", .AutoSize = True, .Checked = True}
-            TabControl1.TabPages.Add(pagina("Artículos", grupo(RaVariosArticulos, RaUnArticulo, TArticulo), grupo(ChCliente, ChCentro, ChPreciosMinMax),
-                                            grupo(ChArticulo, TArticuloDesde, TArticuloHasta), New Label With {.Text = "Varios artículos (separados por comas)", .AutoSize = True},
-                                            TVariosArticulos, grupo(ChFamilia, TFamilia), grupo(porGama, RaPorGama), grupo(RaGamaFileteado, RaGamaGranel),
-                                            grupo(RaOrdenCodigo, RaOrdenNombre)))
-            TabControl1.TabPages.Add(pagina("Familias", grupo(RaFamilias, RaUnaFamilia, TUnaFamilia), RaFamiliasOrdenNombre))
-            TabControl1.TabPages.Add(pagina("Informe general"))
+            TabControl1.TabPages.Add(Pagina("Artículos", Grupo(RaVariosArticulos, RaUnArticulo, TArticulo), Grupo(ChCliente, ChCentro, ChPreciosMinMax),
+                                            Grupo(ChArticulo, TArticuloDesde, TArticuloHasta), New Label With {.Text = "Varios artículos (separados por comas)", .AutoSize = True},
+                                            TVariosArticulos, Grupo(ChFamilia, TFamilia), Grupo(porGama, RaPorGama), Grupo(RaGamaFileteado, RaGamaGranel),
+                                            Grupo(RaOrdenCodigo, RaOrdenNombre)))
+            TabControl1.TabPages.Add(Pagina("Familias", Grupo(RaFamilias, RaUnaFamilia, TUnaFamilia), RaFamiliasOrdenNombre))
+            TabControl1.TabPages.Add(Pagina("Informe general"))
             Panel.Controls.Add(TabControl1)
             Panel.SetColumnSpan(TabControl1, 2)
         End Sub
+
+        Private Shared Function Pagina(titulo As String, ParamArray cs() As Control) As TabPage
+            Dim p As New TabPage(titulo)
+            Dim f As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .WrapContents = True}
+            f.Controls.AddRange(cs)
+            p.Controls.Add(f)
+            Return p
+        End Function
+
+        ''' <summary>Each group of options is its own panel, so its radio buttons exclude only each other.</summary>
+        Private Shared Function Grupo(ParamArray cs() As Control) As FlowLayoutPanel
+            Dim g As New FlowLayoutPanel With {.AutoSize = True}
+            g.Controls.AddRange(cs)
+            Return g
+        End Function
 
         Protected Overrides Sub OnLoad(e As EventArgs)
             MyBase.OnLoad(e)

@@ -34,9 +34,9 @@ Public Class FConexionSeleccionar
             LV.Items.Clear()
             ' Reads slots 0 to 20 inclusive; a slot missing its server or database is not listed.
             For i As Integer = 0 To 20
-                Dim Nombre As String = ModGlobal._ST.Item(i).Nombre
-                Dim Servidor As String = ModGlobal._ST.Item(i).Instancia
-                Dim BaseDatos As String = ModGlobal._ST.Item(i).BaseDatos
+                Dim Nombre As String = ModGlobal._ST.Conexiones(i).Nombre
+                Dim Servidor As String = ModGlobal._ST.Conexiones(i).Instancia
+                Dim BaseDatos As String = ModGlobal._ST.Conexiones(i).BaseDatos
                 If Servidor <> "" And BaseDatos <> "" Then
                     Dim Item As New ListViewItem
                     ' Row text is the slot number, which differs from row position once slots are
