@@ -37,7 +37,7 @@ Namespace StrTrazabilidad
                 LInfo.Text = If(n > 0, codigo & " en " & TUbicacion.Text, "No existe el ID " & codigo)
             Else
                 Dim art = "", nombre = ""
-                If Not Doc.EanDatosArticulo(codigo, art, nombre, silencio:=True) OrElse art = "" Then LInfo.Text = "EAN sin artículo: " & codigo : Return False
+                If Not Doc.Edi.EanDatosArticulo(codigo, art, nombre, silencio:=True) OrElse art = "" Then LInfo.Text = "EAN sin artículo: " & codigo : Return False
                 Dim peso = SL.__DB.__A_Double(TPeso.Text)
                 If peso = 0 AndAlso codigo.Length = 13 AndAlso codigo.StartsWith("2") Then peso = CInt(codigo.Substring(7, 5)) / 1000
                 Dim el As New Elemento
