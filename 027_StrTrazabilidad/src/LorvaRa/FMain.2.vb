@@ -244,7 +244,7 @@ Partial Public Class FMain
             End If
 
             'Abro el grid para poder revisar los datos.
-            Dim Db_ = New FGridLista(, DB, SqlEfectos, "RemesaEmail", "Defecto", "LISTADO DE PROVEEDORES DE LA REMESA " & Num.ToString, True)
+            Dim Db_ = New FGridLista(FGridLista.Accion.Listado, DB, SqlEfectos, "RemesaEmail", "Defecto", "LISTADO DE PROVEEDORES DE LA REMESA " & Num.ToString, True)
             Db_.ShowDialog()
 
             If MsgBox("¿Desea enviar los correos?", vbYesNo) <> vbYes Then

@@ -20,7 +20,7 @@ Partial Public Class FMain
     End Sub
 
     Private Sub ListaDeElementosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Rol.Click, TSB_Rol.Click
-        Doc.Elementos.PantallaLista(Me)
+        Doc.Elementos.PantallaLista(Me, FElementosLista.tiposRegistros.Todos)
     End Sub
 
     Private Sub ListaDeFacturasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -50,7 +50,7 @@ Partial Public Class FMain
     End Sub
 
     Private Sub NuevoCorreoElectrónicoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        _ST.Core.Utilidades.W_PantallaNuevoEMail()
+        _ST.Core.Utilidades.W_PantallaNuevoEMail("")
     End Sub
 
     Private Sub TareasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -1756,7 +1756,7 @@ Public Class StrTrazabilidadConfiguracion
             Public Function Seleccionar(Optional ByRef CasillaTexto As System.Windows.Forms.TextBox = Nothing, Optional ByVal Multiseleccion As Boolean = False) As String
                 Try
                     Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "Usuario,Descripcion", _ST.DbComunes.Info.Database & "..S_Usuarios", _
-                                                           "Usuario,Descripcion", , "Usuario", "Seleccione usuario", Multiseleccion)
+                                                           "Usuario,Descripcion", "", "Usuario", "Seleccione usuario", Multiseleccion)
                 Catch ex As Exception
                     MostrarError(ex)
                     Return ""
@@ -1942,7 +1942,7 @@ Public Class StrTrazabilidadConfiguracion
             Public Function Seleccionar(Optional ByRef CasillaTexto As System.Windows.Forms.TextBox = Nothing, Optional ByVal Multiseleccion As Boolean = False) As String
                 Try
                     Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "Perfil,Descripcion", _ST.DbComunes.Info.Database & "..S_Perfiles", _
-                                                           "Perfil,Descripcion", , "Perfil", "Seleccione perfil", Multiseleccion)
+                                                           "Perfil,Descripcion", "", "Perfil", "Seleccione perfil", Multiseleccion)
                 Catch ex As Exception
                     MostrarError(ex)
                     Return ""

@@ -505,7 +505,7 @@ Partial Friend Class Elemento
             End If
             If vProductividad Then
                 ' Zero net weight at destination is never counted.
-                If NetoDestino <> 0 Then _ST.Core.Empresa.Produccion.Productividad.Registrar(vProceso, vId, Logistica.CodArticulo, Logistica.NumBultos, NetoDestino)
+                If NetoDestino <> 0 Then _ST.Core.Empresa.Produccion.Productividad.Registrar(vProceso, vId, Logistica.CodArticulo, Logistica.NumBultos, CDec(NetoDestino))
             End If
 
 

@@ -313,13 +313,13 @@ Partial Friend Class Elemento
             ' empty result means nothing is loaded.
             If Id.Length = 4 Then Id = DimeIdDadoCodCorto(Id)
             If Id = "" Then Return False
-            Dim dr = Maestro.DataRow(Id)
+            Dim dr = _ST.Core.Empresa.ProduccionElementos.Registro(Id)
             If dr Is Nothing Then Return False
             ' _Id is set only after the row is found, so a failed load leaves the previous Id in
             ' place.
             _Id = Id
             _IdCorto = dr("COD_CORTO").ToString
-            Logistica = __Logistica.__NuevaLogistica(, dr)
+            Logistica = __Logistica.__NuevaLogistica(_ST.Core, dr)
             CodArticuloCaja = dr("CodArticuloCaja").ToString
             CodArticuloPalet = dr("CodArticuloPalet").ToString
             _Grasa = _Sesion.Db.A_Decimal(dr("Grasa"))

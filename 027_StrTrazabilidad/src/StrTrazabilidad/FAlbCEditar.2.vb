@@ -336,7 +336,7 @@ Partial Friend Class FAlbCEditar
 
             Dim Sql = "SELECT " & Columnas & " FROM " & _TablaR & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(_CodigoPedido) & " ORDER BY LINEA"
             ' On failure the message box is shown and the function ends returning False.
-            If Not _Sesion.Db.DataGr_RellenaLista(StrGrResumen.StrGr, , Sql) Then MsgBox("Error rellenando líneas") : Exit Function
+            If Not _Sesion.Db.DataGr_RellenaLista(StrGrResumen.StrGr, Nothing, Sql) Then MsgBox("Error rellenando líneas") : Exit Function
             If bAM Then
                 ' These indexes follow the alias order in Columnas, from 0 for Línea to 10 for
                 ' Total_Eur. Adding or moving a column there shifts these widths and alignments.

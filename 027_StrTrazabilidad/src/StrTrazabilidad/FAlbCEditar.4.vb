@@ -363,7 +363,7 @@ Partial Friend Class FAlbCEditar
                 strSql = strSql & ",OBSERVACIONES=" & _Sesion.Db.SQL.PonComillas(TObserva.Text)
                 strSql = strSql & ",DIVISA=" & _Sesion.Db.SQL.PonComillas(Divisa)
 
-                Dim Almacen As String = SL_Almacen.ValorSeleccionado()
+                Dim Almacen As String = DorraLor.ClXtraEditors.SearchLookupEdit.ValorSeleccionado(SL_Almacen)
                 strSql = strSql & ",Almacen=" & _Sesion.Db.SQL.PonComillas(Almacen)
 
                 strSql = strSql & ",CAMBIO_PTS=" & _Sesion.Db.SQL.A_Numero(LCambio_0.Text.A_Double)

@@ -111,7 +111,7 @@ Partial Public Class FArticulosLista
             _PermisosBorrar = _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "ARTICULOS_BORRAR")
 
             StrT.Utilidades.Filtros.RellenaCombo(CoFiltroArticulos, StrT.Utilidades.Filtros.Tablas.Articulos)
-            Dim ListadoArticulos = New CalriRia.__Core.__Herramientas.__Listados.Listado(Me._ST.Core.Herramientas.Listados,
+            Dim ListadoArticulos = New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados,
                                                                                 Me.CoLista,
                                                                                 CalriRia.__Core.__Herramientas.__Listados.Tipos.Articulos,
                                                                                 Me.InformesMenuItem,

@@ -21,7 +21,7 @@ Partial Public Class FArticulosLista
             Dim TipoListado As String
             Dim NLin As Integer
             With CoLista
-                TipoListado = StrTrazabilidad.StrT.Datos.Listados.SqlListadoSeleccionado(.Text)
+                TipoListado = NorsaNia.__Listados.__CodigoDeTexto(.Text)
                 Dim Es_DS = ""
                 ' The filter is built without WHERE because both paths below decide how to attach
                 ' it. It must be computed before CorrigeSqlListado runs, since that method
@@ -61,7 +61,7 @@ Partial Public Class FArticulosLista
                 NLin = _StrGrid.GridV.RowCount
                 LNRegistros.Text = Format(NLin)
                 ' After a reload the refresh button goes back to the normal text colour.
-                BArticulosRehacerLista.ForeColor = Drawing.Color.FromKnownColor(Drawing.KnownColor.ControlText)
+                BArticulosRehacerLista.ForeColor = System.Drawing.Color.FromKnownColor(System.Drawing.KnownColor.ControlText)
                 LInfo.Text = NLin & " artículos"
             End With
 

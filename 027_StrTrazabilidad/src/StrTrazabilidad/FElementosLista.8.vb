@@ -127,7 +127,7 @@ Partial Public Class FElementosLista
 			If Cod <> "" Then
 				' The item's COD_PALET field links it to a pallet grouping. An empty value means
 				' it has no pallet.
-				Dim CodPalet = _ST.Core.Empresa.ProduccionElementos(Cod).ValorCampo_s("COD_PALET")
+				Dim CodPalet = _ST.Core.Empresa.ProduccionElementos.ValorCampo_s(Cod, "COD_PALET")
 				If CodPalet = "" Then
 					MsgBox("El ID " & Cod & " no tiene palet asociado")
 				Else

@@ -268,7 +268,7 @@ Partial Public Class FKJ
             End Select
 
             Dim CampoClave As String = "-"
-            If _Sesion.Db.DataGr_RellenaLista(DataGr.DataGr, , Sql) Then
+            If _Sesion.Db.DataGr_RellenaLista(DataGr.DataGr, Nothing, Sql) Then
                 Return True
             Else
                 MsgBox("Error al rellenar lista")

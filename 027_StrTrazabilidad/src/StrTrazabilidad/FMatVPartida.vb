@@ -2,7 +2,6 @@ Imports DorraLor.StrEvtControles
 Imports StrExtensiones
 Imports StrLib._StrLib
 Imports System.Data.Common
-Imports SW = CalriRia.__Core.__Empresa.__Stocks.__Stock.__StockWorking
 
 Namespace StrTrazabilidad
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

@@ -43,7 +43,7 @@ Partial Public Class FMatanzaPorcino
             ' Keeps asking while no article is configured, and clears the answer when the code has
             ' no name.
             While Art = ""
-                If SW.Util.StrInputBox("Código del artículo de decomisos:", Art, , , , , , , , True) Then
+                If SW.Util.StrInputBox("Código del artículo de decomisos:", Art, False, False, "", False, False, False, False, True) Then
                     RespNombreArticulo = _ST.Core.Empresa.Articulos.DimeNombre(Art)
                     If RespNombreArticulo = "" Then
                         MsgBox("Artículo incorrecto")

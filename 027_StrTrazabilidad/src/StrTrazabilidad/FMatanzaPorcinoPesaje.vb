@@ -1365,7 +1365,7 @@ Public Class FMatanzaPorcinoPesaje
             If ConectarDbBizerba() Then
                 _BizerbaActivada = True
                 BActivarBizerbaST.Text = "Detener BIZERBA ST"
-                CambiarColor(Me, Me.BackColor, Color.LightGreen)
+                SW.Form.Control.CambiarColor(Me, Me.BackColor, Color.LightGreen)
                 ' 0 or a missing value falls back to 2000 ms.
                 Dim x As Integer = _ST.Core.ParametroConfiguracion("MatP_BizTimer_ms").A_Integer
                 If x <= 0 Then x = 2000
@@ -1388,7 +1388,7 @@ Public Class FMatanzaPorcinoPesaje
             TimerBizerbaST.Stop()
             InfoLista("Timer detenido")
             BActivarBizerbaST.Text = "Activar BIZERBA ST"
-            CambiarColor(Me, Me.BackColor, Color.FromKnownColor(KnownColor.Control))
+            SW.Form.Control.CambiarColor(Me, Me.BackColor, Color.FromKnownColor(KnownColor.Control))
             LTimer.Visible = False
             BRepetir.Visible = False
             Return True

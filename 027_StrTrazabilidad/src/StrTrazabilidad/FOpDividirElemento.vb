@@ -215,7 +215,7 @@ Public Class FOpDividirElemento
                 End If
                 ' Only articles with TIPO_PRECIO 0 need a positive net weight. Other price types
                 ' may be split with zero weight.
-                Dim tipoPrecio = _Sesion.Db.A_Integer(Articulos.DimeValorCampo(LCodArticulo.Text, "TIPO_PRECIO"))
+                Dim tipoPrecio = _Sesion.Db.A_Integer(Datos.Articulos.DimeValorCampo(LCodArticulo.Text, "TIPO_PRECIO"))
 
                 If tipoPrecio = 0 AndAlso Visor1.PesoNeto <= 0 Then
                     LInfo.Text = "PESO incorrecto!!"
@@ -247,13 +247,13 @@ Public Class FOpDividirElemento
                     Registrar(nuevoId, Agrupacion, Ubicacion)
                     Dim etiquetadora = StrEtiquetado1.CodigoEtiqueta
                     If etiquetadora <> "" Then
-                        If SH_RepetirEtiqueta(nuevoId, etiquetadora, ChFormatoEtiOri.Checked) Then SW.Util.DarMensaje("Eti OK")
+                        If Elemento.SH_RepetirEtiqueta(nuevoId, etiquetadora, ChFormatoEtiOri.Checked) Then SW.Util.DarMensaje("Eti OK")
                     End If
                     ' This is skipped when Dividir hands back the same ID as the origin, so that
                     ' label is not printed twice. The origin reprint keeps its own format and uses
                     ' the same label code, even when that code is empty.
                     If ChRepetirEtiquetaOriginal.Checked AndAlso nuevoId <> Viejoid Then
-                        SH_RepetirEtiqueta(Viejoid, etiquetadora, True)
+                        Elemento.SH_RepetirEtiqueta(Viejoid, etiquetadora, True)
                     End If
 
                     ' The visor weight and bundles are reset before TId is cleared. RellenaDatos
@@ -296,7 +296,7 @@ Public Class FOpDividirElemento
                     LNombreArticulo.Text = _ST.Core.Empresa.Articulos.DimeNombre(ValorCampos(0).ToString)
                     ' The family is only looked up when the article name was found. Otherwise it
                     ' stays empty and CondicionFamilia adds no family filter.
-                    If LNombreArticulo.Text <> "" Then LFamilia.Text = Articulos.DimeValorCampos(LCodArticulo.Text, "Familia")(0).ToString
+                    If LNombreArticulo.Text <> "" Then LFamilia.Text = Datos.Articulos.DimeValorCampos(LCodArticulo.Text, "Familia")(0).ToString
                     LPesoNetoInicial.Text = Format(_Sesion.Db.A_Double(ValorCampos(1)), _ST.Core.FormatoPeso)
                     LUdsIni.Text = Format(_Sesion.Db.A_Double(ValorCampos(2)), "")
                     LTaraIni.Text = Format(_Sesion.Db.A_Double(ValorCampos(4)), _ST.Core.FormatoPeso)
@@ -431,7 +431,7 @@ Public Class FOpDividirElemento
                 condi &= "EntradaCuarteo=1"
 
             End If
-            Articulos.SeleccionarTactil(CoArtOrigen, condi, , , "COD_ARTICULO,NOMBRE", "COD_ARTICULO")
+            Datos.Articulos.SeleccionarTactil(CoArtOrigen, condi, , , "COD_ARTICULO,NOMBRE", "COD_ARTICULO")
 
             ColocaNombreArtOrigen()
 
@@ -447,7 +447,7 @@ Public Class FOpDividirElemento
                 If condi <> "" Then condi &= " AND "
                 condi &= "SalidaCuarteo=1"
             End If
-            Articulos.SeleccionarTactil(CoArtDestino, condi, , , "COD_ARTICULO,NOMBRE", "COD_ARTICULO")
+            Datos.Articulos.SeleccionarTactil(CoArtDestino, condi, , , "COD_ARTICULO,NOMBRE", "COD_ARTICULO")
             ColocaNombreArtDestino()
         Catch ex As Exception
             SW.Util.MostrarError(ex)
@@ -537,7 +537,7 @@ Public Class FOpDividirElemento
             Dim Id As String = _ultimoId
             Id = InputBox("ID:", , Id)
             If Id <> "" Then
-                If SH_RepetirEtiqueta(Id) Then
+                If Elemento.SH_RepetirEtiqueta(Id) Then
 
                 End If
             End If
@@ -554,7 +554,7 @@ Public Class FOpDividirElemento
             Dim Id As String = _ultimoId
             Id = InputBox("ID que deseamos deshacer:", , Id)
             If Id <> "" Then
-                If SH_DividirDeshacer(Id) Then
+                If Elemento.SH_DividirDeshacer(Id) Then
                     SW.Util.DarMensaje("OK")
                     MsgBox("*** DESTRUYA LA ETIQUETA CON EL ID: " & Id)
                 Else

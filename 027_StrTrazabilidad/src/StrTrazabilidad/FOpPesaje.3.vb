@@ -109,7 +109,7 @@ Namespace StrTrazabilidad
                             _NumeroCanal = CInt(respuesta)
                             If _NumeroCanal > 0 Then
                                 Select Case _Operacion
-                                    Case TiposOperacion.Despiece, TiposOperacion.PT
+                                    Case TiposOperacion.Piezas, TiposOperacion.PT
                                         IdOrigen = ST.Core.Empresa.MatV.Partidas.Lineas.DimeIdElem(_NumeroCanal)
 
                                 End Select
@@ -599,7 +599,7 @@ Namespace StrTrazabilidad
                     If OmitirEtiqueta OrElse EtiquetadoDesactivado Then
                         LInfo.Text = "Etiqueta omitida"
                     Else
-                        en.SacarEtiqueta(DimeTipoEti, codEtiqueta, , NumEtiquetas, Tabla, LInfoCom, PreguntaCopias:=PreguntaCopias)
+                        en.SacarEtiqueta(DimeTipoEti, codEtiqueta, , NumEtiquetas, Tabla, LInfoCom, OmitirPreguntarNumeroEtiquetas:=Not PreguntaCopias)
                     End If
 
                     If Me._FlejadoModBusTCP IsNot Nothing Then

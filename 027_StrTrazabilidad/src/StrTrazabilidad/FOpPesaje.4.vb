@@ -484,13 +484,13 @@ Partial Friend Class FOpPesaje
                                 Visor1.PesoBrutoVisor = Visor1.PesoBrutoVisor / Repeticiones
 
                                 Select Case Visor1.Logistica.TipoRegistro
-                                    Case __Empresa.__Produccion.__TiposRegistros.tiposRegistro.Unidades,
-                                         __Empresa.__Produccion.__TiposRegistros.tiposRegistro.UnidadesPallet
+                                    Case TiposRegistros.tiposRegistro.Unidades,
+                                         TiposRegistros.tiposRegistro.UnidadesPallet
                                         Visor1.Logistica.NumeroUnidadesDato = Visor1.Logistica.NumeroUnidades / Repeticiones
-                                    Case __Empresa.__Produccion.__TiposRegistros.tiposRegistro.Cajas
+                                    Case TiposRegistros.tiposRegistro.Cajas
                                         Visor1.Logistica.NumeroCajas = Visor1.Logistica.NumeroCajas / Repeticiones
-                                    Case __Empresa.__Produccion.__TiposRegistros.tiposRegistro.Palets, __Empresa.__Produccion.__TiposRegistros.tiposRegistro.Camiones,
-                                        __Empresa.__Produccion.__TiposRegistros.tiposRegistro.SemiRemolque
+                                    Case TiposRegistros.tiposRegistro.Palets, TiposRegistros.tiposRegistro.Camiones,
+                                        TiposRegistros.tiposRegistro.SemiRemolque
                                         Visor1.Logistica.NumeroPalets = Visor1.Logistica.NumeroPalets / Repeticiones
                                 End Select
 

@@ -190,14 +190,14 @@ Partial Friend Class FOpPesaje
                         Try
                             StrEtiquetado1.CodigoEtiqueta = CodEti
                         Catch ex As Exception
-                            SW.MostrarError(ex)
+                            SW.Util.MostrarError(ex)
                         End Try
                         Dim NumEtis As String = "1"
                         ' When ChPreguntarNumeroEtiquetas is checked the input box is skipped and
                         ' NumEtis stays "1", so one label is printed. Otherwise a cancelled box
                         ' prints nothing, and non-numeric text makes CInt throw into the outer
                         ' catch.
-                        If ChPreguntarNumeroEtiquetas.Checked OrElse SW.StrInputBox("Nº de etiquetas:", NumEtis) Then
+                        If ChPreguntarNumeroEtiquetas.Checked OrElse SW.Util.StrInputBox("Nº de etiquetas:", NumEtis) Then
                             For j As Integer = 1 To CInt(NumEtis)
                                 PulsarGrabar(True)
                             Next
@@ -230,7 +230,7 @@ Salir:
                     'True porque tiene un peso fijo como viene de la balanza
                     Dim PesoBalanza As Decimal = Visor1.PesoBrutoVisor
                     Dim NumEtis As String = ""
-                    If SW.StrInputBox("Nº de etiquetas:", NumEtis) Then
+                    If SW.Util.StrInputBox("Nº de etiquetas:", NumEtis) Then
                         ' Non-numeric input throws and is shown by the catch, with nothing saved.
                         ' An input of 0 saves nothing.
                         Dim Num As Integer = NumEtis
@@ -481,7 +481,7 @@ Salir:
     Private Function SeleccionarFecha() As Boolean
         Try
             Dim F As String = LFecha.Text
-            If SW.MostrarCalendario(F) Then
+            If SW.Util.MostrarCalendario(F) Then
                 LFecha.Text = F
                 Return True
             End If

@@ -51,7 +51,7 @@ Public Class FTarifa
             ' z_Empresa, before showing the form to edit one.
             If (z_Tarifa = "") Then
                 TEmpresa.Text = _ST.Core.Sistema.Empresa.Codigo
-                _FormDatos = New __XtraForm.__Datos(Me, , Nothing, LCampo)
+                _FormDatos = New __XtraForm.__Datos(Me, "", Nothing, LCampo)
             Else
                 ' With no company given, the current system company is used.
                 If (z_Empresa = "") Then z_Empresa = _ST.Core.Sistema.Empresa.Codigo
@@ -69,7 +69,7 @@ Public Class FTarifa
                     Me.Close()
                 Else
                     Dim oRow As DataRow = TAccesoronen.Rows(0)
-                    _FormDatos = New __XtraForm.__Datos(Me, , oRow, LCampo)
+                    _FormDatos = New __XtraForm.__Datos(Me, "", oRow, LCampo)
                     Return True
                 End If
             End If

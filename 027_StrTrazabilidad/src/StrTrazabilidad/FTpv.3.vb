@@ -366,7 +366,7 @@ Partial Public Class FTpv
             Dim Pr As String
             Dim NV As String
             Dim CVal As Boolean
-            Dim Dr As DataRow
+            Dim Dr As Object()
             Dim Cp As String
             Dim RegIva As String
             Dim Cn As String

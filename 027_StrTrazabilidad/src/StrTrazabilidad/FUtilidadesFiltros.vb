@@ -2,7 +2,7 @@ Namespace StrTrazabilidad
     ''' <summary>A saved filter (D_Filtros of the system database): its table, name, order and SQL condition; a new one when z_Id is 0.</summary>
     Public Class FUtilidadesFiltros
         Inherits FDialogoCampos
-        Public z_TablaPorDefecto As StrT.Utilidades.Filtros.Tablas
+        Friend z_TablaPorDefecto As StrT.Utilidades.Filtros.Tablas
         Public z_Id As Integer
         Private ReadOnly CoTabla As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Width = 160}
         Private ReadOnly TNombre, TOrden As TextBox

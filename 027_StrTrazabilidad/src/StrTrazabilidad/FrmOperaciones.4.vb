@@ -198,7 +198,7 @@ Partial Public Class FrmOperaciones
             Dim _ot As New Operaciones.Produccion.TiposPesaje
             ' The New value is replaced at once. Only the ProductoTerminado weighing type reaches
             ' Iniciar.
-            _ot = Operaciones.Produccion.TiposPesaje.ProductoTerminado
+            _ot = Operaciones.Produccion.TiposPesaje.Generica
             Dim _lote As String = ""
             Dim _fCad As String = ""
             Dim _ubicacion As String = ""
@@ -449,7 +449,7 @@ Partial Public Class FrmOperaciones
         Dim _ot As New Operaciones.Produccion.TiposPesaje
         ' The weighing type is the only difference between this handler, the multilot one and
         ' BDespiecePT.
-        _ot = Operaciones.Produccion.TiposPesaje.PalletMonolote
+        _ot = Operaciones.Produccion.TiposPesaje.PaletMonolote
         Dim _lote As String = ""
         Dim _fCad As String = ""
         Dim _ubicacion As String = ""
@@ -460,7 +460,7 @@ Partial Public Class FrmOperaciones
     Private Sub BPT_PaletMultilote_Click(sender As Object, e As EventArgs) Handles BPT_PaletMultilote.Click
         'entrada productos terminados
         Dim _ot As New Operaciones.Produccion.TiposPesaje
-        _ot = Operaciones.Produccion.TiposPesaje.PalletMultilote
+        _ot = Operaciones.Produccion.TiposPesaje.PaletMultilote
         Dim _lote As String = ""
         Dim _fCad As String = ""
         Dim _ubicacion As String = ""

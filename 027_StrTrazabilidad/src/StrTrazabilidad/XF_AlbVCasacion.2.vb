@@ -52,7 +52,7 @@ Partial Public Class XF_AlbVCasacion
             CargarFuncionesFecha(TFechaCierreDesde)
             CargarFuncionesFecha(TFechaCierreHasta)
             If _casarSGI Then
-                ComboRellenar(CoSgi, {"BUÑOL", "CHESTE", "TARANCON"},, "BUÑOL")
+                ComboRellenar(CoSgi, {"BUÑOL", "CHESTE", "TARANCON"}, False, "BUÑOL")
                 ComboRellenar(CoTipo, {"VECM"}, True, "VECM")
                 GrPlanta.Visible = True
             Else

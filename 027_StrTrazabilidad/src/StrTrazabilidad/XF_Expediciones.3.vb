@@ -279,6 +279,7 @@ Partial Public Class XF_Expediciones
             ' starts weighing without an order.
             While True
                 Dim codPedido As String = "*"
+                Dim cl As String = ""
                 If Not StrInputBox("Código de pedido:" & vbCrLf & "(Introduzca '*' para pesar sin pedido)", codPedido) Then Exit Sub
                 If codPedido = "" Or codPedido = "*" Then
                     StrTrazabilidad.StrT.Operaciones.Produccion.Iniciar()

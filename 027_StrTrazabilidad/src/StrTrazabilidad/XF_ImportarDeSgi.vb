@@ -1176,7 +1176,7 @@ Public Class XF_ImportarDeSgi
             sql += " AND L.CL_OR_TYPE=" & _Sesion.Db.SQL.PonComillas(coType)
             sql += " AND L.CL_OR_STEP=" & coStep.ToString
             sql += " ORDER BY CL_ID"
-            DorraLor.XtraGridManager.MostrarGrid_Listado("Líneas de albarán en SGI", sql, , ModGlobal._ST.Core.SGI.DB_Planta(_planta), , "SGI_LIN")
+            DorraLor.XtraGridManager.MostrarGrid_Listado("Líneas de albarán en SGI", sql, "", ModGlobal._ST.Core.SGI.DB_Planta(_planta), , "SGI_LIN")
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try
@@ -1234,7 +1234,7 @@ Public Class XF_ImportarDeSgi
             sql += " AND CNF.CO_STEP=" & coStep.ToString
 
             sql += " ORDER BY ECP.CNF_PACKS_PACKLIST_ID,ECP.CNF_PACKS_RD_ID"
-            DorraLor.XtraGridManager.MostrarGrid_Listado("Líneas de envases de albarán en SGI", sql, , ModGlobal._ST.Core.SGI.DB_Planta(_planta), , "SGI_ENV")
+            DorraLor.XtraGridManager.MostrarGrid_Listado("Líneas de envases de albarán en SGI", sql, "", ModGlobal._ST.Core.SGI.DB_Planta(_planta), , "SGI_ENV")
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try

@@ -49,12 +49,12 @@ Partial Public Class Datos
                     ' only its prefix, because splitting "" gives one empty element.
                     Dim VV() = ValValidos.Split(",")
                     Dim VNV() = ValNoValidos.Split(",")
-                    For Each Val In VV
+                    For Each Val As String In VV
                         ' The "(OK)   " and "(KO)   " prefixes, with three spaces, are part of the
                         ' item text. Code that reads the selected value must handle them.
                         Combo.Items.Add("(OK)   " & Val)
                     Next
-                    For Each Val In VNV
+                    For Each Val As String In VNV
                         Combo.Items.Add("(KO)   " & Val)
                     Next
 

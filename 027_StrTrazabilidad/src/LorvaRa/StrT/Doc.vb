@@ -167,7 +167,7 @@ Partial Public Class Doc
                                 If EanDefinido = "" Then EanDefinido = InputBox("No se ha definido el EAN del artículo: " + CodArticulo + vbCrLf + "¿EAN?")
                             End If
                             ' A 12-character code gets a check digit appended, making 13.
-                            If Len(EanDefinido) = 12 Then EanDefinido = EanDefinido + Datos.CodigosBarras.DigitoEan(EanDefinido, 0)
+                            If Len(EanDefinido) = 12 Then EanDefinido = EanDefinido + SL.Datos.__CodigosBarras.__DigitoEan(EanDefinido, 0)
                             Dim NombreArticulo As String
                             If NombreArticuloCliente <> "" Then NombreArticulo = NombreArticuloCliente Else NombreArticulo = R(1).ToString
 

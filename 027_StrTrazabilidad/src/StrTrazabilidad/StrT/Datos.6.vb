@@ -162,7 +162,7 @@ Partial Public Class Datos
 
                 Dim X As Boolean = A_Boolean(_ST.Core.ParametroConfiguracion("TarifaPermEditarHist"))
 
-                Return XtraGridManager.MostrarGrid_Listado("Histórico de tarifa:", sSql, , _Sesion.Db, , "TarifaHistorico", "x", X)
+                Return XtraGridManager.MostrarGrid_Listado("Histórico de tarifa:", sSql, "", _Sesion.Db, , "TarifaHistorico", "x", X)
             Catch ex As Exception
                 MostrarError(ex)
             End Try

@@ -339,7 +339,7 @@ Partial Public Class Datos
         ''' Only active lists of the current company are offered, optionally limited to one
         ''' TIPO_TARIFA. Returns "" when nothing was chosen or on error.
         ''' </summary>
-        Public Shared Function Seleccionar(TTarifa As TextBox, Optional MultiSeleccion As Boolean = False, Optional ByRef RespNombre As String = "", Optional Titulo As String = "Seleccione tarifa", Optional Tipo_CV As String = "") As String
+        Public Shared Function Seleccionar(Optional TTarifa As TextBox = Nothing, Optional MultiSeleccion As Boolean = False, Optional ByRef RespNombre As String = "", Optional Titulo As String = "Seleccione tarifa", Optional Tipo_CV As String = "") As String
             Try
                 Dim SQL As String = "SELECT TARIFA,DESCRIPCION FROM TB_TARIFAS WHERE EMPRESA=" & _Sesion.Db.SQL.PonComillas(_ST.Core.Sistema.Empresa.Codigo) & " AND CH_ACTIVA=1"
                 If Tipo_CV <> "" Then

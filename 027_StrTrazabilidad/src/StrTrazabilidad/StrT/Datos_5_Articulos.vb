@@ -185,7 +185,7 @@ Partial Public Class Datos
         ''' SUBPROGRAMA: Seleccionar 
         ''' DESCRIPCION: Llamada al formulario de Seleccion de articulos
         '''</summary>
-        Public Shared Function Seleccionar(CasillaTexto As Control, MultiSeleccion As Boolean, Optional CondicionAdicional As String = "", Optional ByRef RespNombre As String = "",
+        Public Shared Function Seleccionar(Optional CasillaTexto As Control = Nothing, Optional MultiSeleccion As Boolean = False, Optional CondicionAdicional As String = "", Optional ByRef RespNombre As String = "",
                                               Optional IncluirBloqueados As Boolean = False,
                                               Optional Campos As String = "COD_ARTICULO,NOMBRE",
                                               Optional CamposFiltro As String = "COD_ARTICULO,NOMBRE",

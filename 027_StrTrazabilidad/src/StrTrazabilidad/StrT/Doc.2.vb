@@ -99,7 +99,7 @@ Partial Public Class Doc
                                     If CodTercero.Substring(0, 2) = "CI" Then 'REMOTO
                                         'Buscar el sscc en elemento
                                         Dim Ubicacion As String
-                                        Ubicacion = TERCEROS.DimeDato(CodTercero, "REMOTO_UBICACION")
+                                        Ubicacion = Datos.Terceros.DimeDato(CodTercero, "REMOTO_UBICACION")
                                         ' Every "TRANS" is removed from the configured location,
                                         ' and an empty result falls back to "TRASPASO".
                                         Ubicacion = Ubicacion.Replace("TRANS", "")

@@ -322,7 +322,7 @@ Namespace StrTrazabilidad.StrT
             End Function
 
 
-            Public Shared Function DimeValorCamposL(ByVal Parte As String, ByVal CodArticulo As String, ByVal Campos As String, ByVal EsPT As Boolean) As Object()
+            Public Shared Function DimeValorCamposL(ByVal Parte As String, ByVal CodArticulo As String, ByVal Campos As String, Optional ByVal EsPT As Boolean = False) As Object()
                 Try
                     Dim Linea As Integer = DimeLinea(Parte, CodArticulo, EsPT)
 
@@ -336,7 +336,7 @@ Namespace StrTrazabilidad.StrT
                 End Try
             End Function
 
-            Public Shared Function DimeValorCamposL(ByVal Parte As String, ByVal Linea As Integer, ByVal Campos As String, ByVal EsPT As Boolean) As Object()
+            Public Shared Function DimeValorCamposL(ByVal Parte As String, ByVal Linea As Integer, ByVal Campos As String, Optional ByVal EsPT As Boolean = False) As Object()
                 Try
 
                     Dim Sql As String = "SELECT " & Campos

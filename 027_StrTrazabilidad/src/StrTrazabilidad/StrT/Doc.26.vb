@@ -31,15 +31,15 @@ Partial Public Class Doc
                     _ST.Core.Utilidades.IncrementaLog(FLog, "El pedido " & CodPedido & " ya estaba conformado")
                     Return False
                 End If
-                Dim fechapedido = Doc.DimeDato(CodPedido, "FECHA_PEDIDO")
-                Dim fechaentrega = Doc.DimeDato(CodPedido, "FECHA_ENTREGA")
+                Dim fechapedido = AlbV.DimeDato(CodPedido, "FECHA_PEDIDO")
+                Dim fechaentrega = AlbV.DimeDato(CodPedido, "FECHA_ENTREGA")
                 ' The tariff date is derived from the delivery and order dates of the note.
                 Dim FechaCalculo = _ST.Core.Empresa.Tarifas.DimeFechaCalculo(False, fechaentrega, fechapedido)
                 Dim CodTer As String = ""
                 Dim CodCen As String = ""
                 Dim TipoT = _ST.Core.Empresa.Docs.AlbV.DimeTercero(CodPedido, CodTer, CodCen)
                 Dim CodTar = _ST.Core.Empresa.Tarifas.DimeTarifa(False, CodTer, TipoT, CodCen)
-                Dim Divisa = Doc.DimeDato(CodPedido, "DIVISA")
+                Dim Divisa = AlbV.DimeDato(CodPedido, "DIVISA")
                 If CodTar = "" Then
                     _ST.Core.Utilidades.IncrementaLog(FLog, CodPedido & " TARIFA NO DEFINIDA")
                     Return False

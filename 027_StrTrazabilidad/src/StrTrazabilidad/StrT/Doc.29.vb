@@ -109,7 +109,7 @@ Partial Public Class Doc
                   ' The family field is passed with ';' as the separator to DimeFiltroSucesivo.
                   sSql &= _Sesion.Db.SQL.DimeFiltroSucesivo("A", "FAMILIA", sCodFamilia,,, ";")
                   sSql &= " ORDER BY C.SIGES_CDDELEGA,C.SIGES_CDEJERCI,C.SIGES_CDSERIE,C.SIGES_CDNUMERO "
-                  DorraLor.XtraGridManager.MostrarGrid_Listado("Ventas de " & sCodFamilia & " " & _ST.Core.Empresa.Familias.DimeNombre(sCodFamilia), sSql, , _Sesion.Db, , "StrT_Doc_AlbV", "VentasUnaFamilia")
+                  DorraLor.XtraGridManager.MostrarGrid_Listado("Ventas de " & sCodFamilia & " " & _ST.Core.Empresa.Familias.DimeNombre(sCodFamilia), sSql, "", _Sesion.Db, , "StrT_Doc_AlbV", "VentasUnaFamilia")
                   Return True
                End If
                DarMensaje("Cancelado")
@@ -139,7 +139,7 @@ Partial Public Class Doc
                   sSql &= " AND L.COD_ARTICULO=" & _Sesion.Db.SQL.PonComillas(sCodArticulo)
                   If Filtro <> "" Then sSql &= " AND " & Filtro
                   sSql &= " ORDER BY C.SIGES_CDDELEGA,C.SIGES_CDEJERCI,C.SIGES_CDSERIE,C.SIGES_CDNUMERO "
-                  DorraLor.XtraGridManager.MostrarGrid_Listado("Ventas de " & sCodArticulo & " " & _ST.Core.Empresa.Articulos.DimeNombre(sCodArticulo), sSql, , _Sesion.Db, , "StrT_Doc_AlbV", "VentasUnArticulo")
+                  DorraLor.XtraGridManager.MostrarGrid_Listado("Ventas de " & sCodArticulo & " " & _ST.Core.Empresa.Articulos.DimeNombre(sCodArticulo), sSql, "", _Sesion.Db, , "StrT_Doc_AlbV", "VentasUnArticulo")
                   Return True
                End If
                DarMensaje("Cancelado")

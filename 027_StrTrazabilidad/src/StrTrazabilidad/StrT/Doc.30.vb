@@ -105,7 +105,7 @@ Namespace StrTrazabilidad.StrT
                             sql &= " AND FECHA_ENTREGA>=GETDATE()-" & dias.ToString
                             sql &= " AND FECHA_CIERRE IS NOT NULL"
                             sql &= " ORDER BY FECHA_ENTREGA DESC"
-                            Dim Fm As New FGridLista(FGridLista.Accion.Seleccionar, dbEmpresa, sql, "SelAlbV", "ImpAlbC", "Seleccione la expedición en la empresa origen")
+                            Dim Fm As New FGridLista(FGridLista.Accion.Seleccion, dbEmpresa, sql, "SelAlbV", "ImpAlbC", "Seleccione la expedición en la empresa origen")
                             If Fm.ShowDialog = DialogResult.OK Then
 
                                 Dim dr As DataRow = Fm.z_DR_Actual
@@ -318,7 +318,7 @@ Namespace StrTrazabilidad.StrT
             ''' type gives "". With EsBackup and a backup database set, the name is prefixed with
             ''' that database. For example, "c" with backup database BAK gives BAK..TB_ALBC_CAB.
             ''' </summary>
-            Public Shared Function Tabla(Tipo_CLR As String, ByVal EsBackup As Boolean) As String
+            Public Shared Function Tabla(Optional Tipo_CLR As String = "C", Optional ByVal EsBackup As Boolean = False) As String
                 Try
                     Dim nombreTabla As String = ""
                     Select Case Tipo_CLR.ToUpper
@@ -424,7 +424,7 @@ Namespace StrTrazabilidad.StrT
                         If CodCentro <> "" Then sql &= " AND C.COD_CENTRO=" & _Sesion.Db.SQL.PonComillas(CodCentro)
                         sql &= " AND L.PRECIO_DIV>0 AND C.FECHA_ANULACION IS NULL"
                         sql &= " ORDER BY C.FECHA_ENTREGA DESC"
-                        Return _ST.Formularios.XtraGridManager.MostrarGrid_Listado("Últimos precios de " & CodArticulo & "-" & _ST.Core.Empresa.Articulos.DimeNombre(CodArticulo), sql, , , , "AlbV_UltPrecios", "01")
+                        Return XtraGridManager.MostrarGrid_Listado("Últimos precios de " & CodArticulo & "-" & _ST.Core.Empresa.Articulos.DimeNombre(CodArticulo), sql, "", _Sesion.Db, , "AlbV_UltPrecios", "01")
                     End If
                 Catch ex As Exception
                     MostrarError(ex)

@@ -444,7 +444,7 @@ Partial Public Class Doc
                                 Dim EtiquetaParcial As String = strCodEtiquetaCab.Replace("##LINEAS##", Lineas)
                                 ST.Core.Utilidades.Etiquetado.ImprimeEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Albaranes_Compra_Salida, EtiquetaParcial)
                                 SW.Util.DarMensaje("Etiqueta parcial!!")
-                                Pausa(2000)
+                                SL.Sistema.Pausa(2000)
                                 'Abro etiqueta nueva
                                 Contador = 0
                                 Lineas = FormatoLinea.Replace("##I##", (Contador + 1).ToString).Replace("##LINEA##", "..Continuacion..") & vbCrLf

@@ -77,13 +77,13 @@ Partial Public Class Doc
                 ' Payment method precedence: the argument, then the centre's FORMA_PAGO, then the
                 ' third party's FORMA_PAGO_PRO, then the value read at the Valores step below.
                 If FormaPago = "" Then
-                    FormaPago = Terceros.Centros.DimeDato(CodTercero, CodCentro, TipoTercero, "FORMA_PAGO")
-                    If FormaPago = "" Then FormaPago = Terceros.DimeDato(CodTercero, "FORMA_PAGO_PRO")
+                    FormaPago = Datos.Terceros.Centros.DimeDato(CodTercero, CodCentro, TipoTercero, "FORMA_PAGO")
+                    If FormaPago = "" Then FormaPago = Datos.Terceros.DimeDato(CodTercero, "FORMA_PAGO_PRO")
                 End If
                 ' Payment day has only the first two fallbacks.
                 If DiaPago = "" Then
-                    DiaPago = Terceros.Centros.DimeDato(CodTercero, CodCentro, TipoTercero, "DIA_PAGO")
-                    If DiaPago = "" Then DiaPago = Terceros.DimeDato(CodTercero, "DIA_PAGO_PRO")
+                    DiaPago = Datos.Terceros.Centros.DimeDato(CodTercero, CodCentro, TipoTercero, "DIA_PAGO")
+                    If DiaPago = "" Then DiaPago = Datos.Terceros.DimeDato(CodTercero, "DIA_PAGO_PRO")
                 End If
                 Dim PorcRetencion As Double
                 ' The leading NULL takes index 0, so Valores(1) is FORMA_PAGO, Valores(3)

@@ -495,7 +495,7 @@ Partial Public Class Doc
                     If VentanaPadre Is Nothing Then
                         frm.ShowDialog()
                     Else
-                        If Not EstaCargado(VentanaPadre, "ALBC_LISTA") Then
+                        If Not SW.Form.MDI.EstaCargado(VentanaPadre, "ALBC_LISTA") Then
                             frm.Tag = "ALBC_LISTA"
                             frm.MdiParent = VentanaPadre
                             frm.Show()

@@ -59,7 +59,7 @@ Namespace StrTrazabilidad.StrT
                     Util.MostrarError(ex, "")
                 End Try
             End Function
-            Public Shared Function PantallaEditar(CodPedido As String, EsBackup As Boolean, Optional CodTercero As String = "", Optional preparar As Boolean = False) As Boolean
+            Public Shared Function PantallaEditar(CodPedido As String, Optional EsBackup As Boolean = False, Optional CodTercero As String = "", Optional preparar As Boolean = False) As Boolean
                 Try
                     If ST.Core.Permisos.TienePermisos(ST.Core.Identificacion.Perfil, "ALBC_LISTA", True) Then
                         ' The contract path applies only to new notes opened for a given supplier.

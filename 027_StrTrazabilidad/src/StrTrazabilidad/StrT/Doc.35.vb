@@ -180,7 +180,7 @@ Partial Public Class Doc
                     Sql = Sql & Sesion.Db.SQL.DimeFiltroSucesivo("L", "COD_ARTICULO", CodArticulo)
                     Sql = Sql & " ORDER BY L.COD_ARTICULO,C.FECHA_ENTREGA DESC,C.COD_TERCERO"
 
-                    XtraGridManager.MostrarGrid_Listado("Compras de " & CodArticulo & "-" & ST.Core.Empresa.Articulos.DimeNombre(CodArticulo), Sql, , Sesion.Db, , "StrT_AlbC_Informes", "ComprasUnArticulo")
+                    XtraGridManager.MostrarGrid_Listado("Compras de " & CodArticulo & "-" & ST.Core.Empresa.Articulos.DimeNombre(CodArticulo), Sql, "", Sesion.Db, , "StrT_AlbC_Informes", "ComprasUnArticulo")
 
                 Catch ex As Exception
                     MostrarError(ex)

@@ -392,6 +392,8 @@ Partial Public Class Doc
         AlbC
         FraV
         FraC
+        CPV
+        Vales
     End Enum
 
     Public Enum Estados

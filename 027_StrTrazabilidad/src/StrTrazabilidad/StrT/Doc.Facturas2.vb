@@ -187,7 +187,7 @@ Partial Public Class Doc
             ''' Each movement row stores the running balance after itself. For example, a previous
             ''' SALDO of 150 and an Importe of -20 store 130.
             ''' </summary>
-            Public Shared Function RegistrarMov(ByVal Caja As String, ByVal Importe As Double, ByVal Concepto As String, ByVal Referencia As String, ByVal IDCobro As String) As Boolean
+            Public Shared Function RegistrarMov(ByVal Caja As String, ByVal Importe As Double, ByVal Concepto As String, ByVal Referencia As String, Optional ByVal IDCobro As String = "") As Boolean
                 Dim Saldo As Double
                 Dim SalAux As String
 

@@ -385,13 +385,13 @@ Partial Public Class Doc
                     If IsDate(F_EntradaCebo) And IsDate(F_EntradaString) Then
                         ' Age is counted in 30-day months from birth to slaughter: 700 days gives
                         ' 23 months and qualifies, 750 days gives 25 and does not.
-                        Dim DiasDifFE As Int32 = Convert.ToInt32(Math.Abs(Math.Floor(DateDiff(DateInterval.Day, F_EntradaString, F_SalidaString))))
+                        Dim DiasDifFE As Int32 = Convert.ToInt32(Math.Abs(Math.Floor(DateDiff(DateInterval.Day, CDate(F_EntradaString), CDate(F_SalidaString)))))
                         Dim MesesDifFE As Integer = Math.Floor(DiasDifFE / 30)
 
                         'No entra con más de 24 meses
                         If MesesDifFE <= 24 Then
                             'No entra menos de 3 meses antes de su entrada en sacrificio
-                            If Math.Abs(DateDiff(DateInterval.Day, F_SalidaString, F_EntradaCebo)) >= 90 Then
+                            If Math.Abs(DateDiff(DateInterval.Day, CDate(F_SalidaString), CDate(F_EntradaCebo))) >= 90 Then
                                 'Marca el crotal para ser clasificado hoy en calidad aparte
                                 Sql = "UPDATE MV_PartidasLin SET ProgramaCalidad=1 WHERE Id=" & Id.ToString & " AND Linea=" & Linea.ToString
                                 ' The fattening entry must lie at least 90 days from the slaughter

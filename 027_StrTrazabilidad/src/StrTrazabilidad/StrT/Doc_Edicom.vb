@@ -543,7 +543,7 @@ Namespace StrTrazabilidad.StrT
                     ' An empty CAB path selects the other import. Its result counts as one
                     ' processed or one error for the mail.
                     If ArchivoCab = "" Then
-                        If ImportarPedidosEdiInflu(FLog) Then
+                        If ImportarPedidosEdiFenmerel(FLog) Then
                             tProcesadas = 1
                         Else
                             tErrores = 1

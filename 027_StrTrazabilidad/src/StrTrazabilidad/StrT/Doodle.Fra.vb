@@ -55,7 +55,7 @@ Partial Public Class Doc
                 Dim TotDivPtsBruto, TotDivPtsDesc, TotDivPtsNeto, TotDivPtsIVA, TotDivPtsRE, TotDivPtsIRPF, TotDivPtsTotal As Double
                 Dim TotEurBruto, TotEurDesc, TotEurNeto, TotEurIVA, TotEurRE, TotEurIRPF, TotEurTotal As Double
 
-                CodDivisa = Doc.DimeDivisaFra(Tabla, CodFactura, DivPtsBase, DivEurBase, NumDec, "")
+                CodDivisa = Fra.DimeDivisaFra(Tabla, CodFactura, DivPtsBase, DivEurBase, NumDec, "")
                 ' An unknown currency stops the calculation before any table is touched, and the
                 ' function returns False.
                 If CodDivisa = "" Then
@@ -287,7 +287,7 @@ Partial Public Class Doc
                     ' before it runs.
                     Cursor.Current = Cursors.Default
                     If VencimientosComprobar(EsCompra, CodFactura, Tabla) Then
-                        Call Doc.ActualizarCobrosPtes(EsCompra, CodFactura, True)
+                        Call Fra.ActualizarCobrosPtes(EsCompra, CodFactura, True)
                         Return True
                     End If
 

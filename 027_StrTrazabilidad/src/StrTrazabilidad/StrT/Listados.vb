@@ -5,7 +5,7 @@ Namespace StrTrazabilidad.StrT
 Public Class Listados
 
     Public Shared Function ImprimirListado_____(ByVal listado As String, ByVal tag As String, ByVal formPadre As Form) As Boolean
-        Dim codigo As String = Datos.VCad(listado, " - ")
+        Dim codigo As String = SL.Datos.VCad(listado, " - ")
         ' Comparing a String to Nothing is also true for an empty string, so a blank code returns
         ' False too.
         If codigo = Nothing Then Return False

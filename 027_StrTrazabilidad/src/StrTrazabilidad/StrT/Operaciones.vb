@@ -169,7 +169,7 @@ Partial Public Class Operaciones
                     If parte = "" Then
                         Numero = 1
                     Else
-                        Datos.VCad(parte, "-")
+                        SL.Datos.VCad(parte, "-")
                         Numero = parte.A_Integer + 1
                     End If
                 End If

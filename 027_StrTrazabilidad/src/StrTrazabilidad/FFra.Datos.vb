@@ -1,0 +1,93 @@
+Namespace StrTrazabilidad
+
+    ' What the first commit's FFra and its callers use and it lacks: the invoice read into the
+    ' form, its header saved (a new invoice gets its code from Doc.Fra.DimeNuevoCodigo), the
+    ' totals recalculated and the invoice printed.
+    Partial Public Class FFra
+
+        ''' <summary>Reads the invoice CodFra (header, totals and lines) into the form; a new invoice shows empty.</summary>
+        Public Function RellenaFRA() As Boolean
+            Try
+                LCodigo.Text = CodFra
+                If CodFra = "" Then
+                    LvLineas.Items.Clear()
+                    Return True
+                End If
+                Dim dt As DataTable = _Sesion.Db.DataTable("SELECT * FROM " & TablaCab & " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(CodFra), Nothing, "Table", False)
+                If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return False
+                Dim r As DataRow = dt.Rows(0)
+                Dim v = Function(c As String) If(dt.Columns.Contains(c), r(c).ToString, "")
+                TTercero.Text = v("COD_TERCERO") : LTipo.Text = v("TIPO_TERCERO") : TCentro.Text = v("COD_CENTRO")
+                LTercero.Text = v("RAZON_SOCIAL")
+                If IsDate(v("FECHA")) Then TFecha.Text = Format(CDate(v("FECHA")), "d")
+                LEstado.Text = v("ESTADO") : LDoc.Text = v("TIPO_DOC") : LNumeroD.Text = v("NUMEROD")
+                If v("DIVISA") <> "" Then LDivisa.Text = v("DIVISA")
+                TRefTercero.Text = v("REF_TERCERO")
+                LBruto.Text = Format(SL.__DB.__A_Double(v("BRUTO_DIV")), FMTMoneda)
+                LBase.Text = Format(SL.__DB.__A_Double(v("BASE_DIV")), FMTMoneda)
+                LIva.Text = Format(SL.__DB.__A_Double(v("IVA_DIV")), FMTMoneda)
+                LRec.Text = Format(SL.__DB.__A_Double(v("RE_DIV")), FMTMoneda)
+                LTotalFra.Text = Format(SL.__DB.__A_Double(v("TOTAL_DIV")), FMTMoneda)
+                _Editable = v("ESTADO") = "" OrElse v("ESTADO") = "P"
+                Dim lin As DataTable = _Sesion.Db.DataTable("SELECT * FROM " & TablaLin & " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(CodFra) & " ORDER BY NUM_LINEA", Nothing, "Table", False)
+                If lin IsNot Nothing Then SW.Form.Control.LV.RellenaLV(LvLineas, lin)
+                Return True
+            Catch ex As Exception
+                SW.Util.MostrarError(ex, "")
+                Return False
+            End Try
+        End Function
+
+        ''' <summary>Saves the header; a new invoice gets its code and number first. False when something needed is missing.</summary>
+        Public Function GrabarCabecera() As Boolean
+            Try
+                If TTercero.Text = "" Then MsgBox("Indique el tercero") : Return False
+                If Not IsDate(TFecha.Text) Then MsgBox("Fecha incorrecta") : Return False
+                Dim Fecha As Date = CDate(TFecha.Text)
+                If CodFra = "" Then
+                    Dim Numero As String = ""
+                    Dim Ejercicio As String = Fecha.Year.ToString
+                    CodFra = StrT.Doc.Fra.DimeNuevoCodigo(EsCompra, CoDelegacion.Text, Ejercicio, TSerie.Text, Fecha, Numero)
+                    If CodFra = "" Then MsgBox("Error obteniendo número de fra.") : Return False
+                    Dim ins As String = "INSERT INTO " & TablaCab & "() VALUES ()"
+                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "COD_FACTURA", CodFra, True)
+                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "SERIE", TSerie.Text, True)
+                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "DELEGACION", CoDelegacion.Text, True)
+                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "EJERCICIO", Ejercicio, True)
+                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "NUMERO", Numero, False)
+                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "ESTADO", "P", True)
+                    If _Sesion.Db.EjecutarSql(ins, False) <= 0 Then CodFra = "" : Return False
+                End If
+                Dim Sql As String = "UPDATE " & TablaCab & " SET COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(TTercero.Text) &
+                                    ",TIPO_TERCERO=" & _Sesion.Db.SQL.PonComillas(LTipo.Text) &
+                                    ",COD_CENTRO=" & _Sesion.Db.SQL.PonComillas(TCentro.Text) &
+                                    ",FECHA=" & _Sesion.Db.SQL.A_Fecha(Fecha) &
+                                    ",TIPO_DOC=" & _Sesion.Db.SQL.PonComillas(LDoc.Text) &
+                                    ",DIVISA=" & _Sesion.Db.SQL.PonComillas(LDivisa.Text) &
+                                    ",REF_TERCERO=" & _Sesion.Db.SQL.PonComillas(TRefTercero.Text) &
+                                    " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(CodFra)
+                _Sesion.Db.EjecutarSql(Sql, False)
+                LCodigo.Text = CodFra
+                Return True
+            Catch ex As Exception
+                SW.Util.MostrarError(ex, "")
+                Return False
+            End Try
+        End Function
+
+        ''' <summary>Recalculates the invoice's totals and shows it again.</summary>
+        Private Function Recalcular() As Boolean
+            If CodFra = "" Then Return False
+            StrT.Doc.Fra.Calcular(EsCompra, CodFra, True)
+            Return RellenaFRA()
+        End Function
+
+        ''' <summary>Prints the invoice in view (VistaPrevia shows it on screen first).</summary>
+        Private Function Imprimir(VistaPrevia As Boolean) As Boolean
+            If CodFra = "" Then MsgBox("Grabe antes la factura") : Return False
+            Return StrT.Doc.Fra.Imprimir(EsCompra, CodFra, VistaPrevia)
+        End Function
+
+    End Class
+
+End Namespace

@@ -1,0 +1,28 @@
+Namespace StrTrazabilidad
+
+    ' What the first commit's FMatVClasificacion calls and lacks: saving the grading of the line in
+    ' view (classification, age, colour, article, weight and price) and moving to the next one.
+    Partial Public Class FMatVClasificacion
+
+        Private Sub BGrabar_Click(sender As Object, e As EventArgs) Handles BGrabar.Click
+            Try
+                If LId.Text = "" OrElse LLinea.Text = "" Then Return
+                If TClasificacion.Text = "" Then MsgBox("Indique la clasificación") : Return
+                Dim q = _Sesion.Db.SQL
+                Dim Sql As String = "UPDATE MV_PartidasLin SET Clasificacion=" & q.PonComillas(TClasificacion.Text) &
+                                    ",ClasifInterna=" & q.PonComillas(CoClasificacionInterna.Text) &
+                                    ",CodArticulo=" & q.PonComillas(TArticulo.Text) &
+                                    ",PesoBruto=" & q.A_Numero(TPesoBruto.Text.A_Double) &
+                                    ",PrecioCompra=" & q.A_Numero(TPrecio.Text.A_Double) &
+                                    ",ImporteCompra=" & q.A_Numero(TImporte.Text.A_Double) &
+                                    ",FechaClasificacion=" & q.A_Fecha(Now) &
+                                    " WHERE Id=" & LId.Text.A_Integer & " AND Linea=" & LLinea.Text.A_Integer
+                If _Sesion.Db.EjecutarSql(Sql, False) > 0 Then ColocaSiguiente()
+            Catch ex As Exception
+                MostrarError(ex, "")
+            End Try
+        End Sub
+
+    End Class
+
+End Namespace

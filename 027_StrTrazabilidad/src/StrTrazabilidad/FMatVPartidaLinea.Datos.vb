@@ -1,0 +1,62 @@
+Namespace StrTrazabilidad
+
+    ' What the first commit's FMatVPartidaLinea calls and lacks: the names beside the codes it
+    ' shows (countries, sex, breed, farms) and the saving of the animal's line.
+    Partial Public Class FMatVPartidaLinea
+
+        Private Sub ColocaPaisOri()
+            LPaisOri.Text = _ST.Core.Empresa.Paises.DimeNombre(TPaisOri.Text)
+        End Sub
+
+        Private Sub ColocaPaisCri()
+            LPaisCri.Text = _ST.Core.Empresa.Paises.DimeNombre(TPaisCri.Text)
+        End Sub
+
+        Private Sub ColocaSexo()
+            Select Case TSexo.Text.ToUpper
+                Case "M" : LSexoNombre.Text = "Macho"
+                Case "H" : LSexoNombre.Text = "Hembra"
+                Case Else : LSexoNombre.Text = ""
+            End Select
+        End Sub
+
+        Private Sub ColocaRaza()
+            LRazaNombre.Text = _ST.Core.Empresa.MatV.Razas.DimeNombre(TRaza.Text)
+        End Sub
+
+        Private Sub TCodTerceroUltimaExpl_Leave(sender As Object, e As EventArgs) Handles TCodTerceroUltimaExpl.Leave
+            LCodTerceroUltimaExpl.Text = _ST.Core.Empresa.Terceros.DimeNombre(TCodTerceroUltimaExpl.Text)
+        End Sub
+
+        Private Sub TCodTerceroNacimiento_Leave(sender As Object, e As EventArgs) Handles TCodTerceroNacimiento.Leave
+            LCodTerceroNacimiento.Text = _ST.Core.Empresa.Terceros.DimeNombre(TCodTerceroNacimiento.Text)
+        End Sub
+
+        ''' <summary>Saves the animal's data of the line (z_Partida, z_Linea); True when the row was written.</summary>
+        Private Function PulsarGrabar() As Boolean
+            Try
+                Dim q = _Sesion.Db.SQL
+                Dim Sql As String = "UPDATE MV_PartidasLin SET Crotal=" & q.PonComillas(TCrotal.Text) &
+                    ",Crotal2=" & q.PonComillas(TCrotal2.Text) & ",CrotalMadre=" & q.PonComillas(TCrotalMadre.Text) &
+                    ",Sexo=" & q.PonComillas(TSexo.Text) & ",Raza=" & q.PonComillas(TRaza.Text) &
+                    ",PaisOri=" & q.PonComillas(TPaisOri.Text) & ",PaisCri=" & q.PonComillas(TPaisCri.Text) &
+                    ",ExplotacionNacimiento=" & q.PonComillas(TExplotacionNacimiento.Text) &
+                    ",UltimaExplotacion=" & q.PonComillas(TUltimaExplotacion.Text) &
+                    ",CodTerceroUltimaExpl=" & q.PonComillas(TCodTerceroUltimaExpl.Text) &
+                    ",CodTerceroNacimiento=" & q.PonComillas(TCodTerceroNacimiento.Text) &
+                    ",MarcaPelo=" & q.PonComillas(TMarcaPelo.Text) & ",NumeroPelo=" & q.PonComillas(TNumeroPelo.Text) &
+                    ",CodArticulo=" & q.PonComillas(TCodArticulo.Text) & ",Observacion=" & q.PonComillas(TObservacion.Text) &
+                    If(IsDate(TFechaNacimiento.Text), ",FechaNacimiento=" & q.A_Fecha(CDate(TFechaNacimiento.Text)), "") &
+                    " WHERE Id=" & z_Partida & " AND Linea=" & z_Linea
+                If _Sesion.Db.EjecutarSql(Sql, False) <= 0 Then MsgBox("Error grabando la línea") : Return False
+                DialogResult = DialogResult.OK
+                Return True
+            Catch ex As Exception
+                SW.Util.MostrarError(ex, "")
+                Return False
+            End Try
+        End Function
+
+    End Class
+
+End Namespace

@@ -1,0 +1,9 @@
+// DevExpress stand-in, added for 027: a grid's embedded navigator is a control (a flyout panel is placed over it).
+using System.Windows.Forms;
+
+namespace DevExpress.XtraGrid
+{
+    public partial class ControlNavigator : Control
+    {
+    }
+}
