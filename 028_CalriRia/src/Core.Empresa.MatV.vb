@@ -441,7 +441,7 @@ Partial Public Class __Core
                 ''' </summary>
                 Function ActualizarPrecio(idPrecio As Integer, precioEur As Decimal, Optional sFechaSQL As String = "GETDATE()") As Boolean
                     Dim newid As Integer
-                    Dim nid = Clonar(idPrecio)
+                    Dim nid = Clonar(DataRow(idPrecio, False), "")
                     ' If the clone cannot be created, nothing is updated.
                     If nid Is Nothing Then Return False
                     newid = nid 'pasarlo a integer
@@ -569,7 +569,7 @@ Partial Public Class __Core
                             If tercero = "" Then
                                 v = 0
                             Else
-                                v = _core.Empresa.Terceros.ValorCampo(tercero, c).A_Decimal_O
+                                v = A_Decimal_O(_core.Empresa.Terceros.ValorCampo(tercero, c))
                             End If
                             formula = formula.Replace("#[Tercero:" & c & "]", _DB.SQL.A_Numero(v))
                         Else
@@ -585,7 +585,7 @@ Partial Public Class __Core
                             If ganadero = "" Then
                                 v = 0
                             Else
-                                v = _core.Empresa.Terceros.ValorCampo(ganadero, c).A_Decimal_O
+                                v = A_Decimal_O(_core.Empresa.Terceros.ValorCampo(ganadero, c))
                             End If
                             formula = formula.Replace("#[Ganadero:" & c & "]", _DB.SQL.A_Numero(v))
                         Else

@@ -123,7 +123,7 @@ Partial Public Class FAlbVEditar
                 Estado = TextoCelda(_ColEstado, fila)
                 Dim sTipoFecha As String
                 sTipoFecha = _core.Empresa.Tarifas.DimeFechaCalculo(False, TFecha_1.Text, TFecha_0.Text)
-                PrecioTarifa = _core.Empresa.Tarifas.DimePrecio(False, CodTarifa, CodArti, Ud, Kg, CoDivisa.Text, sTipoFecha, False, Estado, "", False, Nothing, 0)
+                PrecioTarifa = _core.Empresa.Tarifas.DimePrecio(False, CodTarifa, CodArti, Ud, Kg, SW.Form.Control.Combo.CodigoSeleccionado(CoDivisa), sTipoFecha, False, Estado, "", False, Nothing, 0)
                 ' A zero tariff price keeps the price already in the cell, which for a newly
                 ' placed article is the 0 set in ColocaArticulo.
                 If PrecioTarifa <> 0 Then
@@ -396,7 +396,7 @@ Partial Public Class FAlbVEditar
         Try
             ' Column 1 holds the stored line number. When it is 0, the user must type one, and an
             ' empty or non-numeric answer cancels the delete.
-            Dim Linea As Integer = e.Row.Cells(1).Value.A_Integer_O
+            Dim Linea As Integer = A_Integer_O(e.Row.Cells(1).Value)
             If Linea = 0 Then
                 Dim texto As String
                 texto = InputBox("Nº de línea a borrar:")
