@@ -394,7 +394,7 @@ Namespace StrTrazabilidad
                     Dim Borrado As Boolean = False
 
                     If ST.Core.ParametroConfiguracion("BorrarPiezasMaestro").A_Boolean Then
-                        Borrado = ST.Core.Empresa.ProduccionElementos.BorrarElemento(ST.Core.Puesto, False, , , , , True, TablaPiezas:=TablaPiezas)
+                        Borrado = ST.Core.Empresa.ProduccionElementos.BorrarElemento(ST.Core.Puesto, False, , , , , True, tablaDatos:=TablaPiezas)
                     End If
 
                     If Not Borrado Then

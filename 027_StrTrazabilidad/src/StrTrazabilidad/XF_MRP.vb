@@ -432,7 +432,7 @@ Public Class XF_MRP
 
             Dim VId As Integer = IdActual(True)
             If VId > 0 Then
-                _Sesion.MRP.WinImprimir(VId, "MRP", vistaPrevia, "", False, "", False, "")
+                _Sesion.MRP.WinImprimir(VId, "MRP", vistaPrevia)
             End If
 
         Catch ex As Exception

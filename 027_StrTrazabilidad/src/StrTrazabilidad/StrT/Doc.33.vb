@@ -263,7 +263,7 @@ Partial Public Class Doc
                 End If
 
                 If Decision Then
-                    _ST.Core.Empresa.Almacen.PorSaldos.EliminarMovimientos(, Codigo)
+                    _ST.Core.Empresa.Almacen.PorSaldos.EliminarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.AC, Codigo)
                     Cursor.Current = Cursors.WaitCursor
                     ' The stock movements are removed before the transaction opens, and every
                     ' delete below runs inside it.
@@ -429,7 +429,7 @@ Partial Public Class Doc
 
                         ' Stock movements are registered before the header update and outside its
                         ' transaction.
-                        _ST.Core.Empresa.Almacen.PorSaldos.RegistrarMovimientos(, CodPedido)
+                        _ST.Core.Empresa.Almacen.PorSaldos.RegistrarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.AC, CodPedido)
 
                         _Sesion.Db.Transaccion("B")
                         Try

@@ -171,10 +171,10 @@ Namespace StrTrazabilidad.StrT
             ''' </summary>
             Public Shared Function GrabarElemDeposito(ByVal CodDepo As String, ByVal Fecha As DateTime, ByVal CodArticulo As String, ByVal Concepto As String,
                                                         ByVal Tara As Double, ByVal Bruto As Double, ByVal Bultos As Double, ByVal Ubicacion As String,
-                                                        ByVal Envase As String, ByVal Observacion As String, ByVal CodAlmacen As String,
-                                                      ByVal ModificarAlbaran As Boolean, ByVal DUA As String, ByVal Posicion As String, ByVal Lote As Long,
-                                                      ByVal Lote2 As String, ByVal KgPorBulto As Double, ByVal Familia As String, CodigoAduana As String,
-                                                        ByVal TaraPalet As Double, ByVal NumPalet As Integer, Optional IdForzado As String = "", Optional ByVal Bruto_S As Double = 0, Optional ByVal Tara_S As Double = 0) As String
+                                                        Optional ByVal Envase As String = "", Optional ByVal Observacion As String = "", Optional ByVal CodAlmacen As String = "",
+                                                      Optional ByVal ModificarAlbaran As Boolean = False, Optional ByVal DUA As String = "", Optional ByVal Posicion As String = "", Optional ByVal Lote As Long = 0,
+                                                      Optional ByVal Lote2 As String = "", Optional ByVal KgPorBulto As Double = 0, Optional ByVal Familia As String = "", Optional CodigoAduana As String = "",
+                                                        Optional ByVal TaraPalet As Double = 0, Optional ByVal NumPalet As Integer = 0, Optional IdForzado As String = "", Optional ByVal Bruto_S As Double = 0, Optional ByVal Tara_S As Double = 0) As String
                 'Calculo el nuevo ID
                 Try
                     ' Everything up to the commit is rolled back on any error.
