@@ -511,7 +511,7 @@ Partial Public Class Datos
         End Function
         Public Shared Function SeleccionarDespiece(ByRef CasillaTexto As System.Windows.Forms.TextBox, ByVal MultiSeleccion As Boolean) As String
             Try
-                Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "COD_DESPIECE,DESCRIPCION", "TB_DESPIECES", , , "COD_DESPIECE", "Despiece", MultiSeleccion)
+                Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "COD_DESPIECE,DESCRIPCION", "TB_DESPIECES", "COD_DESPIECE,DESCRIPCION", "", "COD_DESPIECE", "Despiece", MultiSeleccion)
             Catch ex As System.Exception
                 SW.Util.MostrarError(ex)
                 Return ""

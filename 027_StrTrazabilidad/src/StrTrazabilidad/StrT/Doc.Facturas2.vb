@@ -156,7 +156,7 @@ Partial Public Class Doc
         Public Class Caja
             Public Shared Function Seleccionar(ByVal CasillaTexto As TextBox, Optional ByVal Multiseleccion As Boolean = False) As String
                 ' Lets the user pick from TB_CAJAS; the value returned comes from COD_CAJA.
-                Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "COD_CAJA,DESCRIPCION", "TB_CAJAS", , , "COD_CAJA", "Seleccione caja", Multiseleccion)
+                Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "COD_CAJA,DESCRIPCION", "TB_CAJAS", "COD_CAJA,DESCRIPCION", "", "COD_CAJA", "Seleccione caja", Multiseleccion)
             End Function
 
             ''' <summary>

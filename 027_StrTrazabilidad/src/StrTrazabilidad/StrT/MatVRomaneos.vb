@@ -175,7 +175,7 @@ Partial Friend Class MatV
             Public Shared Function Seleccionar(ByVal CasillaTexto As TextBox, Optional ByVal Multiseleccion As Boolean = False,
                                                Optional ByVal Condicion As String = "") As String
                 ' Condicion filters the list offered; the value returned comes from Tipo.
-                Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "Tipo,Nombre", "MV_TiposLiquidacion", , Condicion, "Tipo", "Seleccione tipo de Liquidación", Multiseleccion)
+                Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "Tipo,Nombre", "MV_TiposLiquidacion", "Tipo,Nombre", Condicion, "Tipo", "Seleccione tipo de Liquidación", Multiseleccion)
             End Function
 
             Public Shared Function PantallaNuevo() As Boolean
