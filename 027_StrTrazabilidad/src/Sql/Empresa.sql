@@ -4285,3 +4285,19 @@ CREATE VIEW V_TERCEROS_TIPO AS
 SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_TERC_TIPO
 UNION
 SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_CENTROS_TIPO;
+
+-- The deposit's settings of each company and branch (027: series and formats of deposit notes,
+-- read at start by Doc.Depo.DimeElementoConfiguracion; columns of its structure check).
+CREATE TABLE CFG_Deposito (
+    Empresa varchar(4) NOT NULL,
+    Delegacion varchar(2) NOT NULL,
+    AlbVEntradaSerie varchar(2),
+    AlbVSalidaSerie varchar(2),
+    AlbVEntradaFormato varchar(15),
+    AlbVSalidaFormato varchar(15),
+    TipoTerceroDefecto varchar(2),
+    TipoDepositoDefecto varchar(2),
+    FraVSerieDefecto varchar(2),
+    AjustarPeriodosFechaFra bit,
+    PRIMARY KEY (Empresa, Delegacion)
+);
