@@ -701,3 +701,14 @@ CREATE TABLE UT_ReglasGrid (
     CodLista varchar(20),
     Equipo varchar(50)
 );
+
+-- The saved filters of the lists (027: the "Filtro" combo of the articles, third parties and
+-- delivery notes lists; columns of its structure check).
+CREATE TABLE D_Filtros (
+    Id int IDENTITY(1,1) NOT NULL,
+    Nombre varchar(50),
+    Tabla varchar(30),
+    Filtro text,
+    Orden int,
+    PRIMARY KEY (Id)
+);
