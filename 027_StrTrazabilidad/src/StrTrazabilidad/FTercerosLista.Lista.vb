@@ -73,6 +73,8 @@ Namespace StrTrazabilidad
         ''' <summary>Fills the grid of the tab in view with what the filter selects.</summary>
         Private Function RellenaLV() As Boolean
             Try
+                ' The filter boxes change while the form loads, before its grids exist.
+                If GridActual() Is Nothing Then Return False
                 Dim w As String = DimeFiltro(False)
                 Dim Sql As String
                 Select Case TabC.SelectedIndex
