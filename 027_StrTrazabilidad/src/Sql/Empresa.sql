@@ -3949,6 +3949,17 @@ CREATE TABLE TB_TERCEROS (
     TIPO_EXPLOTACION varchar(100),
     YYYY_INICIO varchar(100),
     ZONA_NIELSEN varchar(100),
+    C_BANCO varchar(100),
+    C_DIGITO varchar(100),
+    C_IBAN varchar(100),
+    C_NUMERO varchar(100),
+    C_OFICINA varchar(100),
+    INTRA_CODENTB varchar(100),
+    INTRA_CODNATA varchar(100),
+    INTRA_CODNATB varchar(100),
+    INTRA_CODREGEST varchar(100),
+    INTRA_PUERTO varchar(100),
+    INTRA_TIPTRA varchar(100),
     PRIMARY KEY (COD_TERCERO)
 );
 
