@@ -6,3 +6,5 @@ Imports System.Reflection
 <Assembly: AssemblyProduct("StrTrazabilidad")>
 <Assembly: AssemblyVersion("1.0.0.0")>
 <Assembly: AssemblyFileVersion("1.0.0.0")>
+' Its tests reach the start module (ModInicio is Friend).
+<Assembly: Runtime.CompilerServices.InternalsVisibleTo("StrTrazabilidad.Tests")>

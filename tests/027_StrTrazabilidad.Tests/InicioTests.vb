@@ -1,0 +1,39 @@
+''' <summary>
+''' The start of the program: the options a user or FMain gives it (USUARIO:, PUESTO:) and the
+''' connection it builds from the slots of its .config, through 027's own ModInicio and
+''' __StrTrazabilidad as Main uses them.
+''' </summary>
+Public Class InicioTests
+
+    <Fact>
+    Public Sub UsuarioYPuestoDados_SeLeenDeLasOpciones()
+        Dim puesto As String = ""
+        Dim usuario = LorvaRa.ModInicio.UsuarioDado({"StrTrazabilidad.exe", "INICIAR:ARTICULOS", "usuario:ADMIN", "PUESTO:002"}, puesto)
+        Assert.Equal("ADMIN", usuario)
+        Assert.Equal("002", puesto)
+    End Sub
+
+    <Fact>
+    Public Sub OpcionesCortas_SeIgnoran_YLaUltimaGana()
+        Dim puesto As String = "001"
+        ' "PUESTO:7" has only 8 characters: it is skipped and the workstation stays as it was.
+        Dim usuario = LorvaRa.ModInicio.UsuarioDado({"USUARIO:A", "USUARIO:B", "PUESTO:7", ""}, puesto)
+        Assert.Equal("B", usuario)
+        Assert.Equal("001", puesto)
+        Assert.Equal("", LorvaRa.ModInicio.UsuarioDado(Nothing, puesto))
+    End Sub
+
+    <Fact>
+    Public Sub CadenaDeConexion_DeLaInstanciaYLaBase()
+        Dim c = StrTrazabilidad.__StrTrazabilidad.__CadenaConexionSql("(local)", "Sistema", "", "")
+        Assert.Contains("database=Sistema", c)
+        Assert.Contains("server=(local)", c)
+        Assert.Contains("Integrated Security=SSPI", c)
+        Dim conUsuario = StrTrazabilidad.__StrTrazabilidad.__CadenaConexionSql("(local)", "Sistema", "str", "x")
+        Assert.DoesNotContain("Integrated Security", conUsuario)
+        ' A slot without instance or database is not configured.
+        Assert.Equal("", StrTrazabilidad.__StrTrazabilidad.__CadenaConexionSql("", "Sistema", "", ""))
+        Assert.Equal("", StrTrazabilidad.__StrTrazabilidad.__CadenaConexionSql("(local)", "", "", ""))
+    End Sub
+
+End Class
