@@ -18,7 +18,7 @@ Namespace LorvaRa
 Partial Public Class FMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub TareasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TareasMenuItem_Click(sender As Object, e As EventArgs) Handles TareasMenuItem.Click
         Try
             ' Users who are not administrators get no screen and no message.
             If _ST.Core.Sistema.EsAdministrador Then
@@ -29,7 +29,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ReglasFormatoGridsMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ReglasFormatoGridsMenuItem_Click(sender As Object, e As EventArgs) Handles ReglasFormatoGridsMenuItem.Click
         Try
             _ST.Core.Herramientas.ReglasFormatoGrid.WinPantallaMaestro(Me)
         Catch ex As Exception
@@ -37,7 +37,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub OrdenesCYEMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OrdenesCYEMenuItem_Click(sender As Object, e As EventArgs) Handles OrdenesCYEMenuItem.Click
         Try
             ' This form opens as its own window, not as an MDI child, starting in production mode.
             Dim F = New FormProduccion(_ST.StrProduccion, StrProduccion.FormProduccion.AccionesInicio.Produccion)
@@ -47,7 +47,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub GraficoCYEMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GraficoCYEMenuItem_Click(sender As Object, e As EventArgs) Handles GraficoCYEMenuItem.Click
         Try
             Dim F = New FGraficoProduccion(_Sesion.Db)
             F.MdiParent = Me
@@ -57,7 +57,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ParteCYEMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ParteCYEMenuItem_Click(sender As Object, e As EventArgs) Handles ParteCYEMenuItem.Click
         Try
 
             Dim F = New FParteProduccion(_ST.StrProduccion)
@@ -68,7 +68,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub FormulasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub FormulasMenuItem_Click(sender As Object, e As EventArgs) Handles FormulasMenuItem.Click
         Try
 
             ' The typed Nothing picks the overload that takes a Form, so no owner is set.
@@ -78,11 +78,11 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub DalteTixMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DalteTixMenuItem_Click(sender As Object, e As EventArgs) Handles DalteTixMenuItem.Click
         StrT.Utilidades.DalteTix.Mostrar(Me)
     End Sub
 
-    Private Sub EnviarEmailDeTestMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EnviarEmailDeTestMenuItem_Click(sender As Object, e As EventArgs) Handles EnviarEmailDeTestMenuItem.Click
         Try
 
             Dim Email = ""
@@ -113,7 +113,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub TiposDeTransformacionMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TiposDeTransformacionMenuItem_Click(sender As Object, e As EventArgs) Handles TiposDeTransformacionMenuItem.Click
         Try
             _ST.Core.Empresa.Produccion.TiposTransformacion.WinPantallaMaestro(Me)
         Catch ex As Exception
@@ -121,11 +121,11 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub EjecutarSqlMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EjecutarSqlMenuItem_Click(sender As Object, e As EventArgs) Handles EjecutarSqlMenuItem.Click
         DorraLor.__UtilidadesDB.__WPantalla_EjecutarSql(_Sesion.Db, _ST.Log, Me)
     End Sub
 
-    Private Sub DiccionarioMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DiccionarioMenuItem_Click(sender As Object, e As EventArgs) Handles DiccionarioMenuItem.Click
         Try
             If _Sesion Is Nothing OrElse _Sesion.Db.Diccionario Is Nothing Then
                 __Diccionario.__w_Mostrar(Nothing, Me, _Sesion.Db)
@@ -137,7 +137,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub SqlPredefinidasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SqlPredefinidasMenuItem_Click(sender As Object, e As EventArgs) Handles SqlPredefinidasMenuItem.Click
         Try
             Dim FDatos As New FGrDatos
             Call FDatos.MostrarLista(_Sesion.Db, "SELECT * FROM TB_SQL")
@@ -146,7 +146,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub StrDbSchemaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StrDbSchemaMenuItem_Click(sender As Object, e As EventArgs) Handles StrDbSchemaMenuItem.Click
         Try
 
             Dim F As New StrDbSchema.FMain
@@ -158,7 +158,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub VisitasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VisitasMenuItem_Click(sender As Object, e As EventArgs) Handles VisitasMenuItem.Click
         Try
             _ST.Core.Empresa.Visitas.WinPantallaMaestro(Me)
         Catch ex As Exception
@@ -166,7 +166,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub StrExceleratorMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StrExceleratorMenuItem_Click(sender As Object, e As EventArgs) Handles StrExceleratorMenuItem.Click
         Try
             Dim maestro = New NorsaNia.__Excelerator(_ST.Core.Conexion)
             maestro.WinPantallaMaestro(Me)
@@ -186,7 +186,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub TiposDeRegistrosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TiposDeRegistrosMenuItem_Click(sender As Object, e As EventArgs) Handles TiposDeRegistrosMenuItem.Click
         Try
             _ST.Core.Empresa.Produccion.TiposRegistros.WinPantallaMaestro(Me)
         Catch ex As Exception
@@ -194,7 +194,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub EnvioCartaPagoEmailMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EnvioCartaPagoEmailMenuItem_Click(sender As Object, e As EventArgs) Handles EnvioCartaPagoEmailMenuItem.Click
 
         Dim SNum = ""
         Dim Nenvios = 0
@@ -295,7 +295,7 @@ Partial Public Class FMain
 
     End Sub
 
-    Private Sub MotivosDevolucionMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MotivosDevolucionMenuItem_Click(sender As Object, e As EventArgs) Handles MotivosDevolucionMenuItem.Click
         Try
             _ST.Core.Empresa.MotivosDevolucion.WinPantallaMaestro(Me)
         Catch ex As Exception
@@ -303,7 +303,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub TransformacionTiposPaletMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TransformacionTiposPaletMenuItem_Click(sender As Object, e As EventArgs) Handles TransformacionTiposPaletMenuItem.Click
 
         _ST.Core.Empresa.ProduccionTiposPalet.WinPantallaMaestro(Me)
 
@@ -313,21 +313,21 @@ Partial Public Class FMain
 
     End Sub
 
-    Private Sub CambiosVersionMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CambiosVersionMenuItem_Click(sender As Object, e As EventArgs) Handles CambiosVersionMenuItem.Click
         __Core.__Utilidades.__W_www_Explorar("http://www.fabricante.example/cms/index.php/producto/historial-de-cambios")
     End Sub
 
-    Private Sub ContratosVentaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ContratosVentaMenuItem_Click(sender As Object, e As EventArgs) Handles ContratosVentaMenuItem.Click
         ' EsCompra=0 limits the list to sales contracts.
         _ST.Core.Empresa.Contratos.WinPantallaMaestro(Me, "EsCompra=0")
     End Sub
 
-    Private Sub ContratosCompraMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ContratosCompraMenuItem_Click(sender As Object, e As EventArgs) Handles ContratosCompraMenuItem.Click
         ' EsCompra=1 limits the list to purchase contracts.
         _ST.Core.Empresa.Contratos.WinPantallaMaestro(Me, "EsCompra=1")
     End Sub
 
-    Private Sub MostrarBuscadorMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MostrarBuscadorMenuItem_Click(sender As Object, e As EventArgs) Handles MostrarBuscadorMenuItem.Click
         Try
             ' The search screen needs both a session and a core. Without either, the user gets a
             ' message instead.
@@ -341,7 +341,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub DiagramasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DiagramasMenuItem_Click(sender As Object, e As EventArgs) Handles DiagramasMenuItem.Click
         Try
             Dim F As System.Windows.Forms.Form = New StrDiagram.FrmDiagrama()
             F.ShowDialog()
@@ -350,7 +350,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub StrTextMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StrTextMenuItem_Click(sender As Object, e As EventArgs) Handles StrTextMenuItem.Click
         Try
             Dim F As System.Windows.Forms.Form = New StrText.FrmStrText
             F.ShowDialog()
@@ -359,7 +359,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub StrOfficeMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StrOfficeMenuItem_Click(sender As Object, e As EventArgs) Handles StrOfficeMenuItem.Click
         Try
 
             Dim F As System.Windows.Forms.Form = New StrOffice.FrmMain
@@ -370,7 +370,7 @@ Partial Public Class FMain
     End Sub
 
 
-    Private Sub BOffice_Click(sender As Object, e As EventArgs)
+    Private Sub BOffice_Click(sender As Object, e As EventArgs) Handles BOffice.Click
         Try
             ' The panel object is created on the first click and reused on later ones, tied to the
             ' BOffice button.
@@ -380,14 +380,14 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub BBuscar_Click(sender As Object, e As EventArgs)
+    Private Sub BBuscar_Click(sender As Object, e As EventArgs) Handles BBuscar.Click
         Try
             _ST.Core.WinPantallaBuscador(Me)
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub GestionCambiosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GestionCambiosMenuItem_Click(sender As Object, e As EventArgs) Handles GestionCambiosMenuItem.Click
         Try
             If _ST.Core.Conexion.GestionCambios IsNot Nothing Then
 
@@ -406,7 +406,7 @@ Partial Public Class FMain
     End Sub
 
 
-    Private Sub GenerarExcelMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GenerarExcelMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarExcelMenuItem.Click
         Try
 
             Dim Maestro = New __Excelerator(_ST.Core.Conexion)
@@ -431,7 +431,7 @@ Partial Public Class FMain
 
     End Sub
 
-    Private Sub LotesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LotesMenuItem_Click(sender As Object, e As EventArgs) Handles LotesMenuItem.Click
         Try
             _ST.Core.Empresa.Produccion.Lotes.WinPantallaMaestro(Me)
         Catch ex As Exception

@@ -12,7 +12,7 @@ Namespace LorvaRa
 Partial Public Class FMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub ComprobarBaseDeDatosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComprobarBaseDeDatosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComprobarBaseDeDatosToolStripMenuItem.Click
         Try
             Dim LForm As New FSincronizarBBDD
             LForm.ShowDialog()
@@ -23,7 +23,7 @@ Partial Public Class FMain
         Doc.Elementos.PantallaLista(Me, FElementosLista.tiposRegistros.Todos)
     End Sub
 
-    Private Sub ListaDeFacturasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListaDeFacturasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListaDeFacturasToolStripMenuItem.Click
         ' True opens the purchase invoice list; the sales menu passes False.
         Doc.Fra.PantallaLista(True, Me)
     End Sub
@@ -32,11 +32,11 @@ Partial Public Class FMain
         Info.PantallaAcercaDe()
     End Sub
 
-    Private Sub SeguimientoDePartidasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SeguimientoDePartidasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeguimientoDePartidasToolStripMenuItem.Click
         ModIniciarPantallas.IniciarPartidas(Me)
     End Sub
 
-    Private Sub ProgramasMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProgramasMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgramasMenu.Click
         Try
             ' Does nothing when there is no database object or the connection fails; no message is
             ' shown.
@@ -49,37 +49,37 @@ Partial Public Class FMain
         Catch ex As Exception : Util.MostrarError(ex) : End Try
     End Sub
 
-    Private Sub NuevoCorreoElectrónicoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NuevoCorreoElectrónicoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoCorreoElectrónicoToolStripMenuItem.Click
         _ST.Core.Utilidades.W_PantallaNuevoEMail("")
     End Sub
 
-    Private Sub TareasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TareasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TareasToolStripMenuItem.Click
         ModIniciarPantallas.IniciarTareas(Me)
     End Sub
 
-    Private Sub ControlDeTiemposToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ControlDeTiemposToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControlDeTiemposToolStripMenuItem.Click
         ClControlTiempos.IniciarPantalla(Me)
     End Sub
 
-    Private Sub EscandallosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EscandallosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EscandallosToolStripMenuItem.Click
         Datos.Produccion.PantallaEscandallos(Me)
     End Sub
 
-    Private Sub PartesDeDespieceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PartesDeDespieceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PartesDeDespieceToolStripMenuItem.Click
         ' The second argument selects the type of work order: "D" despiece, "F" fileteado, "P"
         ' pulido.
         Doc.Partes.MostrarPantallaLista(Me, "D")
     End Sub
 
-    Private Sub PartesDeFileteadoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PartesDeFileteadoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PartesDeFileteadoToolStripMenuItem.Click
         Doc.Partes.MostrarPantallaLista(Me, "F")
     End Sub
 
-    Private Sub PartesDePulidoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PartesDePulidoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PartesDePulidoToolStripMenuItem.Click
         Doc.Partes.MostrarPantallaLista(Me, "P")
     End Sub
 
-    Private Sub ControlDeTiemposDeOperacionesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ControlDeTiemposDeOperacionesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControlDeTiemposDeOperacionesToolStripMenuItem.Click
         ClControlTiempos.IniciarPantalla(Me)
     End Sub
 
@@ -87,15 +87,15 @@ Partial Public Class FMain
         Operaciones.kk_Procesos.Iniciar(Me)
     End Sub
 
-    Private Sub DefiniciónYSeguimientoDePartidasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DefiniciónYSeguimientoDePartidasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefiniciónYSeguimientoDePartidasToolStripMenuItem.Click
         ModIniciarPantallas.IniciarPartidas(Me)
     End Sub
 
-    Private Sub ListaDeProductoTerminadoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListaDeProductoTerminadoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListaDeProductoTerminadoToolStripMenuItem.Click
         Doc.Elementos.PantallaLista(Me, FElementosLista.tiposRegistros.Producido)
     End Sub
 
-    Private Sub ListaDeMateriaPrimaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListaDeMateriaPrimaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListaDeMateriaPrimaToolStripMenuItem.Click
         Doc.Elementos.PantallaLista(Me, FElementosLista.tiposRegistros.Transformado)
     End Sub
 
@@ -103,52 +103,52 @@ Partial Public Class FMain
         ModIniciarPantallas.IniciarEscandallosTeoricos(Me)
     End Sub
 
-    Private Sub NuevoPedidoBarquetasToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NuevoPedidoBarquetasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NuevoPedidoBarquetasToolStripMenuItem.Click
         Try
             ModIniciarPantallas.IniciarNuevoPedidoBarquetas(Me)
         Catch ex As Exception : Util.MostrarError(ex) : End Try
     End Sub
 
-    Private Sub ListaDeFacturasToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ListaDeFacturasToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ListaDeFacturasToolStripMenuItem1.Click
         Doc.Fra.PantallaLista(False, Me)
     End Sub
 
-    Private Sub PocketPCToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PocketPCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PocketPCToolStripMenuItem.Click
         ModIniciarPantallas.IniciarPocketPc(Me)
     End Sub
 
-    Private Sub NuevaFacturaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NuevaFacturaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NuevaFacturaToolStripMenuItem.Click
         ' True creates a purchase invoice and False a sales invoice, as in the side-bar buttons.
         Doc.Fra.PantallaNueva(True)
     End Sub
 
-    Private Sub VentasAlbVAgruparMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VentasAlbVAgruparMenuItem_Click(sender As Object, e As EventArgs) Handles VentasAlbVAgruparMenuItem.Click
         Doc.AlbV.MostrarPantallaAgruparAlbV(Me)
     End Sub
 
-    Private Sub TPVToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TPVToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TPVToolStripMenuItem.Click
         ' Permissions are applied again once Iniciar returns. The side-bar TPV button does not do
         ' this.
         Doc.TPV.Iniciar()
         ComprobarPermisos()
     End Sub
 
-    Private Sub MensajesInstantaneosEnRedWindowsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MensajesInstantaneosEnRedWindowsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MensajesInstantaneosEnRedWindowsToolStripMenuItem.Click
         Try
             Dim LForm As New FMensajesInstantaneos
             LForm.ShowDialog()
         Catch ex As Exception : Util.MostrarError(ex) : End Try
     End Sub
 
-    Private Sub EnvíoDeEmailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EnvíoDeEmailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnvíoDeEmailToolStripMenuItem.Click
         Utilidades.NuevoEmail()
     End Sub
 
-    Private Sub EtiquetasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EtiquetasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EtiquetasMenuItem.Click
         Etiquetas.PantallaLista(Me)
     End Sub
 
-    Private Sub MantenimientoDeUsuariosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MantenimientoDeUsuariosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MantenimientoDeUsuariosToolStripMenuItem.Click
         _ST.Seguridad.PantallaSeguridad(Me)
     End Sub
 
@@ -168,7 +168,7 @@ Partial Public Class FMain
         Catch ex As Exception : Util.MostrarError(ex) : Return Nothing : End Try
     End Function
 
-    Private Sub PaginaWebStr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PaginaWebStr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaginaWebStr.Click
         CalriRia.__Core.__Utilidades.__W_www_Explorar("www.empresa-software.example")
     End Sub
 
@@ -182,7 +182,7 @@ Partial Public Class FMain
         SW.Form.AmpliarSystemMenu(Me)
     End Sub
 
-    Private Sub GenerarApuntesDeCarteraToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GenerarApuntesDeCarteraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarApuntesDeCarteraToolStripMenuItem.Click
         Try
             Dim LForm As New FNexusCartera
             LForm.MdiParent = Me
@@ -314,7 +314,7 @@ Partial Public Class FMain
         End Try
     End Function
 
-    Private Sub MostrarBarraVerticalMenu_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MostrarBarraVerticalMenu_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MostrarBarraVerticalMenu.CheckedChanged
         Try
             ' The vertical bar follows the check state. Both the menu click and the close button
             ' only change Checked.
@@ -322,11 +322,11 @@ Partial Public Class FMain
         Catch ex As Exception : Util.MostrarError(ex) : End Try
     End Sub
 
-    Private Sub MostrarBarraVerticalMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MostrarBarraVerticalMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MostrarBarraVerticalMenu.Click
         MostrarBarraVerticalMenu.Checked = Not MostrarBarraVerticalMenu.Checked
     End Sub
 
-    Private Sub BPanelIzqCerrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BPanelIzqCerrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BPanelIzqCerrar.Click
         MostrarBarraVerticalMenu.Checked = False
     End Sub
 
@@ -591,7 +591,7 @@ Partial Public Class FMain
     ''' Meant to run once: the timer stops only after ComprobarMdi returns normally. If that call
     ''' throws, the check is repeated on the next tick.
     ''' </summary>
-    Private Sub TimerMdi_Tick(sender As Object, e As EventArgs)
+    Private Sub TimerMdi_Tick(sender As Object, e As EventArgs) Handles TimerMdi.Tick
         Try
             ComprobarMdi()
             TimerMdi.Stop()

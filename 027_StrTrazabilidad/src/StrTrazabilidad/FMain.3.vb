@@ -256,31 +256,31 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub EdiImportarPedidosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EdiImportarPedidosMenuItem_Click(sender As Object, e As EventArgs) Handles EdiImportarPedidosMenuItem.Click
         StrT.Doc.Edi.ImportarPedidosEdi(False)
     End Sub
 
-    Private Sub AsignarACobradorToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AsignarACobradorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AsignarACobradorToolStripMenuItem.Click
         ClNexus.PantallaAsignarCobrador()
     End Sub
 
-    Private Sub RecepciónDeEfectosToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub RecepciónDeEfectosToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles RecepciónDeEfectosToolStripMenuItem1.Click
         ClNexus.PantallaCobrosRecepcionar()
     End Sub
 
-    Private Sub NexusListaEfectosCMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NexusListaEfectosCMenuItem_Click(sender As Object, e As EventArgs) Handles NexusListaEfectosCMenuItem.Click
         ClNexus.PantallaListaEfectos(True)
     End Sub
 
-    Private Sub NexusListaEfectosVMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NexusListaEfectosVMenuItem_Click(sender As Object, e As EventArgs) Handles NexusListaEfectosVMenuItem.Click
         ClNexus.PantallaListaEfectos(False)
     End Sub
 
-    Private Sub ControlEnvasesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ControlEnvasesMenuItem_Click(sender As Object, e As EventArgs) Handles ControlEnvasesMenuItem.Click
         _ST.Core.Empresa.Envases.WinPantallaControlEnvases("", Nothing)
     End Sub
 
-    Private Sub DevolucionEnvasesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DevolucionEnvasesMenuItem_Click(sender As Object, e As EventArgs) Handles DevolucionEnvasesMenuItem.Click
         StrT.Datos.Envases.Devoluciones()
     End Sub
 
@@ -295,7 +295,7 @@ Partial Public Class FMain
         End If
     End Sub
 
-    Private Sub AyudaPrincipalMenuItem_DropDownOpening(sender As Object, e As EventArgs)
+    Private Sub AyudaPrincipalMenuItem_DropDownOpening(sender As Object, e As EventArgs) Handles AyudaPrincipalMenuItem.DropDownOpening
         Try
             Dim l As New StrL.__Links(_ST.Core.dbComunes)
             l.RellenaMenuGrupos(LinksMenuItem, False)
@@ -304,15 +304,15 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub DepoConceptosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DepoConceptosMenuItem_Click(sender As Object, e As EventArgs) Handles DepoConceptosMenuItem.Click
         StrT.Doc.Depo.PantallaDefinirConceptos()
     End Sub
 
-    Private Sub DepoTiposDeDepositoMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DepoTiposDeDepositoMenuItem_Click(sender As Object, e As EventArgs) Handles DepoTiposDeDepositoMenuItem.Click
         StrT.Doc.Depo.PantallaDefinirTiposDeposito()
     End Sub
 
-    Private Sub DepoTiposDeMovimientosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DepoTiposDeMovimientosMenuItem_Click(sender As Object, e As EventArgs) Handles DepoTiposDeMovimientosMenuItem.Click
         StrT.Doc.Depo.PantallaDefinirTiposMovimientos()
     End Sub
 
@@ -320,48 +320,48 @@ Partial Public Class FMain
         _ST.Core.Empresa.Paises.WinPantallaMaestro(Nothing, "")
     End Sub
 
-    Private Sub DepoArticulosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DepoArticulosMenuItem_Click(sender As Object, e As EventArgs) Handles DepoArticulosMenuItem.Click
         StrT.Datos.Articulos.PantallaLista(Me, False)
     End Sub
 
-    Private Sub DepoConfiguracionMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DepoConfiguracionMenuItem_Click(sender As Object, e As EventArgs) Handles DepoConfiguracionMenuItem.Click
         StrT.Doc.Depo.PantallaConfiguracion()
     End Sub
 
-    Private Sub MovimientosPorArtículosToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MovimientosPorArtículosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MovimientosPorArtículosToolStripMenuItem.Click
         StrT.Doc.Depo.PantallaMovimientos("", "", "", "")
     End Sub
 
-    Private Sub TarifasToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TarifasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TarifasToolStripMenuItem.Click
         StrT.Doc.Depo.PantallaTarifas("", "", "")
     End Sub
 
-    Private Sub ListaDocumentosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ListaDocumentosMenuItem_Click(sender As Object, e As EventArgs) Handles ListaDocumentosMenuItem.Click
         StrT.Doc.Depo.PantallaLista(Me)
     End Sub
 
-    Private Sub ListaPorPesadasToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ListaPorPesadasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListaPorPesadasToolStripMenuItem.Click
         StrT.Doc.Depo.PantallaElementos(Me, "", "", "", "")
     End Sub
 
-    Private Sub MovimientosDeUnClienteToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MovimientosDeUnClienteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MovimientosDeUnClienteToolStripMenuItem.Click
         StrT.Doc.Depo.PantallaMovimientos("", "", "", "")
     End Sub
 
-    Private Sub DepoListaFacturasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DepoListaFacturasMenuItem_Click(sender As Object, e As EventArgs) Handles DepoListaFacturasMenuItem.Click
         ' The invoice list is opened already filtered to the series that DimeSerieFra returns.
         StrT.Doc.Fra.PantallaLista(False, Me, False, StrT.Doc.Depo.DimeSerieFra(), "")
     End Sub
 
-    Private Sub SaldosPorArtículosToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SaldosPorArtículosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaldosPorArtículosToolStripMenuItem.Click
         StrT.Doc.Depo.PantallaSaldos(Me)
     End Sub
 
-    Private Sub GeneraciónDeFacturasToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GeneraciónDeFacturasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GeneraciónDeFacturasToolStripMenuItem.Click
         StrT.Doc.Depo.PantallaGenerarFacturas()
     End Sub
 
-    Private Sub EntradaADepósitoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EntradaADepósitoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EntradaADepósitoToolStripMenuItem.Click
         Try
             ' EjecutarScic is tried first. The built-in entry screen opens only when it returns
             ' False.
@@ -382,7 +382,7 @@ Partial Public Class FMain
     End Sub
 
 
-    Private Sub GenerarAsientosToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GenerarAsientosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarAsientosToolStripMenuItem.Click
         ClNexus.GenerarAsientosDesdeExcel()
     End Sub
 
@@ -395,11 +395,11 @@ Partial Public Class FMain
         End If
     End Sub
 
-    Private Sub ComparativosToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ComparativosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ComparativosToolStripMenuItem.Click
         StrT.Doc.AlbV.PantallaComparativos(Me)
     End Sub
 
-    Private Sub GenerarFacturasDeAlmacenamientoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GenerarFacturasDeAlmacenamientoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarFacturasDeAlmacenamientoToolStripMenuItem.Click
         Try
             Dim f1 As New FGenerarFacturasAlmacen()
             f1.ShowDialog()
@@ -417,7 +417,7 @@ Partial Public Class FMain
         End If
     End Sub
 
-    Private Sub NexusActualizarRiesgoClientesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NexusActualizarRiesgoClientesMenuItem_Click(sender As Object, e As EventArgs) Handles NexusActualizarRiesgoClientesMenuItem.Click
         Try
             Dim NexusEmpresa As String = _ST.Empresa.NexusEmpresa
             ' An empty Nexus company only shows a message, and no statement is sent.
@@ -438,25 +438,25 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub VentanaHorizontalMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VentanaHorizontalMenuItem_Click(sender As Object, e As EventArgs) Handles VentanaHorizontalMenuItem.Click
         Try
             Me.LayoutMdi(System.Windows.Forms.MdiLayout.TileHorizontal)
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub VentanaVerticalMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VentanaVerticalMenuItem_Click(sender As Object, e As EventArgs) Handles VentanaVerticalMenuItem.Click
         Try
             Me.LayoutMdi(System.Windows.Forms.MdiLayout.TileVertical)
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub VentanaCascadaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VentanaCascadaMenuItem_Click(sender As Object, e As EventArgs) Handles VentanaCascadaMenuItem.Click
         Me.LayoutMdi(System.Windows.Forms.MdiLayout.Cascade)
     End Sub
-    Private Sub ConexionRemotaConStrMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ConexionRemotaConStrMenuItem_Click(sender As Object, e As EventArgs) Handles ConexionRemotaConStrMenuItem.Click
     End Sub
 
-    Private Sub DescargasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DescargasMenuItem_Click(sender As Object, e As EventArgs) Handles DescargasMenuItem.Click
         CalriRia.__Core.__Utilidades.__W_www_Explorar("https://descargas.example/")
     End Sub
 
@@ -469,7 +469,7 @@ Partial Public Class FMain
         End If
     End Sub
 
-    Private Sub IniciarPelveDorMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub IniciarPelveDorMenuItem_Click(sender As Object, e As EventArgs) Handles IniciarPelveDorMenuItem.Click
         Try
             Dim frm As New PelveDor.FMain
             frm.Show()
@@ -478,7 +478,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub BizerbaImportarRegistrosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BizerbaImportarRegistrosMenuItem_Click(sender As Object, e As EventArgs) Handles BizerbaImportarRegistrosMenuItem.Click
         Try
             ' The main window stays hidden while the import screen runs and is shown again once
             ' the call returns.
@@ -499,7 +499,7 @@ Partial Public Class FMain
         End If
     End Sub
 
-    Private Sub EquivalenciasDeCamposDeNexusToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EquivalenciasDeCamposDeNexusToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EquivalenciasDeCamposDeNexusToolStripMenuItem.Click
         Try
             ' The table opens only for administrators, and other users get nothing.
             If _ST.Core.Sistema.EsAdministrador(False, "") Then
@@ -511,7 +511,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ImprimirLasEtiquetasDeOtroTerminalToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImprimirLasEtiquetasDeOtroTerminalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirLasEtiquetasDeOtroTerminalToolStripMenuItem.Click
         Try
             StrT.Etiquetas.PantallaAgenteImpresion()
         Catch ex As Exception
@@ -522,18 +522,18 @@ Partial Public Class FMain
         StrT.Doc.Ofertas.PantallaNuevo(True, Me)
     End Sub
 
-    Private Sub NuevaOfertaDeProveedorToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NuevaOfertaDeProveedorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NuevaOfertaDeProveedorToolStripMenuItem.Click
         StrT.Doc.Ofertas.PantallaNuevo(True, Me)
     End Sub
-    Private Sub OfeCNuevaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OfeCNuevaMenuItem_Click(sender As Object, e As EventArgs) Handles OfeCNuevaMenuItem.Click
         StrT.Doc.Ofertas.PantallaNuevo(False, Me)
     End Sub
 
-    Private Sub ListaDeOfertasDeProveedorToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ListaDeOfertasDeProveedorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListaDeOfertasDeProveedorToolStripMenuItem.Click
         StrT.Doc.PantallaLista(StrT.Doc.TiposDocumentos.OfeC, Me)
     End Sub
 
-    Private Sub ListaOfeVMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ListaOfeVMenuItem_Click(sender As Object, e As EventArgs) Handles ListaOfeVMenuItem.Click
         StrT.Doc.PantallaLista(StrT.Doc.TiposDocumentos.OfeV, Me)
     End Sub
 
@@ -549,11 +549,11 @@ Partial Public Class FMain
         StrT.Doc.Ofertas.PantallaNuevo(False, Me)
     End Sub
 
-    Private Sub BackUpDatabaseMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BackUpDatabaseMenuItem_Click(sender As Object, e As EventArgs) Handles BackUpDatabaseMenuItem.Click
         StrT.Utilidades.CopiaSeguridad()
     End Sub
 
-    Private Sub SeleccionarEmpresaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SeleccionarEmpresaMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionarEmpresaMenuItem.Click
         SeleccionarEmpresa()
     End Sub
     ''' <summary>

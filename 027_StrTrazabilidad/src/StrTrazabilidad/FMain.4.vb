@@ -36,7 +36,7 @@ Partial Public Class FMain
 
 #Region "Mdi"
 
-    Private Sub EmpresaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EmpresaMenuItem_Click(sender As Object, e As EventArgs) Handles EmpresaMenuItem.Click
         Try
             ' Any error opening the company properties is swallowed without a message.
             _ST.Empresa.PantallaPropiedades(_ST.Core.Sistema.Empresa.Codigo)
@@ -51,7 +51,7 @@ Partial Public Class FMain
         StrT.Informes.StrReportsIniciar("STRReports.ControlImpresionStrReports")
     End Sub
 
-    Private Sub ExportaciónDeDatosAArchivosDeTextoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExportaciónDeDatosAArchivosDeTextoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportaciónDeDatosAArchivosDeTextoToolStripMenuItem.Click
         Try
             Dim Sql As String
             Dim fTablas As New FGrDatos
@@ -64,7 +64,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub LogMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LogMenuItem_Click(sender As Object, e As EventArgs) Handles LogMenuItem.Click
         Try
             _ST.Log.PantallaLogs()
 
@@ -76,7 +76,7 @@ Partial Public Class FMain
     ''' <summary>
     ''' Opens the same log screen as LogMenuItem.
     ''' </summary>
-    Private Sub LogCfgMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LogCfgMenuItem_Click(sender As Object, e As EventArgs) Handles LogCfgMenuItem.Click
         Try
             _ST.Log.PantallaLogs()
         Catch ex As Exception
@@ -84,7 +84,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MostrarPanelMdi_Click(sender As Object, e As EventArgs)
+    Private Sub MostrarPanelMdi_Click(sender As Object, e As EventArgs) Handles MostrarPanelMdi.Click
         Try
             ' The MDI panel and the BOffice button are always shown or hidden together. The choice
             ' is stored in the user settings so it can be restored next time.
@@ -141,11 +141,11 @@ Partial Public Class FMain
         End If
     End Sub
 
-    Private Sub BMensajeNuevo_Click(sender As Object, e As EventArgs)
+    Private Sub BMensajeNuevo_Click(sender As Object, e As EventArgs) Handles BMensajeNuevo.Click
         StrT.Utilidades.MensajesInternos.NuevoMensaje()
     End Sub
 
-    Private Sub HojasDeControlDeTransporteToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub HojasDeControlDeTransporteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HojasDeControlDeTransporteToolStripMenuItem.Click
         StrT.Doc.AlbV.ControlTte.PantallaLista()
     End Sub
 
@@ -161,7 +161,7 @@ Partial Public Class FMain
         _ST.Core.Conexion.Listados.WinPantallaListados("")
     End Sub
 
-    Private Sub MatanzaVacunoMenuItem_DropDownOpening(sender As Object, e As EventArgs)
+    Private Sub MatanzaVacunoMenuItem_DropDownOpening(sender As Object, e As EventArgs) Handles MatanzaVacunoMenuItem.DropDownOpening
 
         Try
             ' Permissions are read every time the menu opens, so changes to them apply without
@@ -604,27 +604,27 @@ Partial Public Class FMain
         StrT.Datos.TiposFacturacion.PantallaDefinir()
     End Sub
 
-    Private Sub LocalizacionZonasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LocalizacionZonasMenuItem_Click(sender As Object, e As EventArgs) Handles LocalizacionZonasMenuItem.Click
         StrT.Datos.Localizacion.DefinirZonas()
     End Sub
 
-    Private Sub LocalizacionZonasNielsenMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LocalizacionZonasNielsenMenuItem_Click(sender As Object, e As EventArgs) Handles LocalizacionZonasNielsenMenuItem.Click
         StrT.Datos.Localizacion.DefinirZonasNielsen()
     End Sub
 
-    Private Sub LocalizacionMercadosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LocalizacionMercadosMenuItem_Click(sender As Object, e As EventArgs) Handles LocalizacionMercadosMenuItem.Click
         DefinirDatos("TB_MERCADOS", "", "")
     End Sub
 
-    Private Sub SectoresLocalizacionMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SectoresLocalizacionMenuItem_Click(sender As Object, e As EventArgs) Handles SectoresLocalizacionMenuItem.Click
         DefinirDatos("TB_SECTORES", "", "")
     End Sub
 
-    Private Sub DespiecesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DespiecesMenuItem_Click(sender As Object, e As EventArgs) Handles DespiecesMenuItem.Click
         StrT.Datos.Articulos.Despieces.PantallaDefinir(Me, False)
     End Sub
 
-    Private Sub DefinicionEtiquetasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DefinicionEtiquetasMenuItem_Click(sender As Object, e As EventArgs) Handles DefinicionEtiquetasMenuItem.Click
         StrT.Etiquetas.PantallaLista(Me)
     End Sub
 
@@ -652,11 +652,11 @@ Partial Public Class FMain
 
 #Region "Impresion de etiquetas"
 
-    Private Sub AlamcenEtiquetasDeUbicacionMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlamcenEtiquetasDeUbicacionMenuItem_Click(sender As Object, e As EventArgs) Handles AlamcenEtiquetasDeUbicacionMenuItem.Click
         StrT.Datos.Ubicaciones.ImprimirEtiquetasUbicaciones(Ubicaciones)
     End Sub
 
-    Private Sub AlmacenEtiquetasDePosicionMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlmacenEtiquetasDePosicionMenuItem_Click(sender As Object, e As EventArgs) Handles AlmacenEtiquetasDePosicionMenuItem.Click
         StrT.Datos.Ubicaciones.ImprimirEtiquetasUbicaciones(Posiciones)
     End Sub
 
@@ -670,27 +670,27 @@ Partial Public Class FMain
         _ST.Core.Empresa.Produccion.Incidencias.WinPantallaMaestro(Nothing, "")
     End Sub
 
-    Private Sub DefinicionInformesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DefinicionInformesMenuItem_Click(sender As Object, e As EventArgs) Handles DefinicionInformesMenuItem.Click
         StrT.Informes.Iniciar("", Me)
     End Sub
 
 #End Region
 
 
-    Private Sub VentasEnvasesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VentasEnvasesMenuItem_Click(sender As Object, e As EventArgs) Handles VentasEnvasesMenuItem.Click
         _ST.Core.Empresa.Envases.WinPantallaMaestro(Me, "")
     End Sub
 
-    Private Sub TransformacionTiposDeCajaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TransformacionTiposDeCajaMenuItem_Click(sender As Object, e As EventArgs) Handles TransformacionTiposDeCajaMenuItem.Click
         _ST.Core.Empresa.ProduccionTiposCaja.WinPantallaMaestro(Me, "")
     End Sub
 
 
-    Private Sub VentasMotivosModificacionAlbaranesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VentasMotivosModificacionAlbaranesMenuItem_Click(sender As Object, e As EventArgs) Handles VentasMotivosModificacionAlbaranesMenuItem.Click
         StrT.Doc.AlbV.DefinirMotivosModificacion()
     End Sub
 
-    Private Sub DatosBasicosEquivalenciasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatosBasicosEquivalenciasMenuItem_Click(sender As Object, e As EventArgs) Handles DatosBasicosEquivalenciasMenuItem.Click
         StrT.Datos.Equivalencias.PantallaLista(Me)
     End Sub
 End Class

@@ -12,11 +12,11 @@ Partial Public Class FMain
     ' ------------------------------------------------------------------------------------
     ' Definiciones de opciones de menú
 #Region "Menú datos basicos"
-    Private Sub EstructurasCodigosBarrasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EstructurasCodigosBarrasMenuItem_Click(sender As Object, e As EventArgs) Handles EstructurasCodigosBarrasMenuItem.Click
         StrT.Datos.EstructurasCodigosBarras.PantallaLista(Me)
     End Sub
 
-    Private Sub CondicionesCompraVentaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CondicionesCompraVentaMenuItem_Click(sender As Object, e As EventArgs) Handles CondicionesCompraVentaMenuItem.Click
         Try
             Dim dg As New FGrDatos
             ' Opens a generic grid over the whole table, sorted by code.
@@ -27,7 +27,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub VentasAlbChecksMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VentasAlbChecksMenuItem_Click(sender As Object, e As EventArgs) Handles VentasAlbChecksMenuItem.Click
         Try
             Dim dg As New FGrDatos
             dg.MostrarLista(_Sesion.Db, "SELECT * FROM TB_ALBV_TIPOS_CHECK ORDER BY TIPO_CHECK", "Tipos de CHECK en albaranes de ventas", False, True, True)
@@ -37,7 +37,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub UnidadesDeMedidaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub UnidadesDeMedidaMenuItem_Click(sender As Object, e As EventArgs) Handles UnidadesDeMedidaMenuItem.Click
         Try
             _ST.Core.Empresa.Unidades.WinPantallaMaestro(Me)
 
@@ -46,11 +46,11 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ObservacionesPredefinidasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ObservacionesPredefinidasMenuItem_Click(sender As Object, e As EventArgs) Handles ObservacionesPredefinidasMenuItem.Click
         StrT.Datos.Observaciones.PantallaLista()
     End Sub
 
-    Private Sub ComprasObservacionesRecepcionMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ComprasObservacionesRecepcionMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasObservacionesRecepcionMenuItem.Click
         Try
             Dim gd As New FGrDatos
             gd.MostrarLista(_Sesion.Db, "SELECT * FROM TB_COMPRAS_OBS_LISTA ORDER BY CODIGO", "Definición de observaciones de compras", False, True, True)
@@ -60,7 +60,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub DepositosOrigenMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DepositosOrigenMenuItem_Click(sender As Object, e As EventArgs) Handles DepositosOrigenMenuItem.Click
         Try
             Dim df As New FGrDatos
             df.MostrarLista(_Sesion.Db, "SELECT * FROM TB_COMPRAS_DEP ORDER BY DEPOSITO", "DEFINICION DE DEPOSITO ORIGEN", False, True, True)
@@ -70,15 +70,15 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ClasificacionRecepcionMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ClasificacionRecepcionMenuItem_Click(sender As Object, e As EventArgs) Handles ClasificacionRecepcionMenuItem.Click
         StrT.Datos.Articulos.Clasificacion.PantallaDefinir()
     End Sub
 
-    Private Sub ObservacionesPredefinidasDesgloseMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ObservacionesPredefinidasDesgloseMenuItem_Click(sender As Object, e As EventArgs) Handles ObservacionesPredefinidasDesgloseMenuItem.Click
         Elemento.ObsDesglose.Mantenimiento()
     End Sub
 
-    Private Sub LogMaestrosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LogMaestrosMenuItem_Click(sender As Object, e As EventArgs) Handles LogMaestrosMenuItem.Click
         Try
             ' G_Maestros is read from dbComunes, the common database, not from the session
             ' database used by the other lists.
@@ -91,11 +91,11 @@ Partial Public Class FMain
 #End Region
 
 #Region "Stocks"
-    Private Sub TrazabilidadMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TrazabilidadMenuItem_Click(sender As Object, e As EventArgs) Handles TrazabilidadMenuItem.Click
         StrT.Datos.Produccion.PantallaTrazabilidad(Me)
     End Sub
 
-    Private Sub AlmacenKjMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlmacenKjMenuItem_Click(sender As Object, e As EventArgs) Handles AlmacenKjMenuItem.Click
         StrT.Datos.Almacen.KJ.PantallaListadoStock(Me)
     End Sub
 
@@ -103,11 +103,11 @@ Partial Public Class FMain
 
 #Region "Menu utilidades"
 
-    Private Sub SnapMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SnapMenuItem_Click(sender As Object, e As EventArgs) Handles SnapMenuItem.Click
         StrT.Utilidades.Snap.Mostrar("StrTrazabilidad")
     End Sub
 
-    Private Sub AdministradorFichasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AdministradorFichasMenuItem_Click(sender As Object, e As EventArgs) Handles AdministradorFichasMenuItem.Click
         Try
             ' FichaUsuario can be Nothing, so the user gets a message instead of a null reference.
             If _Sesion.FichaUsuario Is Nothing Then
@@ -121,11 +121,11 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ProductividadMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ProductividadMenuItem_Click(sender As Object, e As EventArgs) Handles ProductividadMenuItem.Click
         StrT.Operaciones.PantallaProductividad(Me)
     End Sub
 
-    Private Sub EventosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EventosMenuItem_Click(sender As Object, e As EventArgs) Handles EventosMenuItem.Click
         Try
             ' An empty first argument is passed, so the events screen opens with no filter value.
             StrT.Utilidades.WinPantallaEventos("", Me)
@@ -137,7 +137,7 @@ Partial Public Class FMain
 
 #End Region
 
-    Private Sub DatosBasicosAlmacenesMaestroMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatosBasicosAlmacenesMaestroMenuItem_Click(sender As Object, e As EventArgs) Handles DatosBasicosAlmacenesMaestroMenuItem.Click
         Try
             _ST.Core.Empresa.Almacen.Almacenes.WinPantallaMaestro(Me)
 
@@ -146,7 +146,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub DatosBasicosAlmacenesTiposMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DatosBasicosAlmacenesTiposMenuItem_Click(sender As Object, e As EventArgs) Handles DatosBasicosAlmacenesTiposMenuItem.Click
         Try
             ' The accepted type names are shown first. MsgBox blocks, so the master screen opens
             ' only after the message is dismissed.
@@ -164,11 +164,11 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ClasificadoresMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ClasificadoresMenuItem_Click(sender As Object, e As EventArgs) Handles ClasificadoresMenuItem.Click
         _Sesion.Produccion.Clasificadores.WinPantallaMaestro(Me)
     End Sub
 
-    Private Sub ImportarXMLDeDocumentosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImportarXMLDeDocumentosMenuItem_Click(sender As Object, e As EventArgs) Handles ImportarXMLDeDocumentosMenuItem.Click
         Try
             Dim rut As String = Util.FormAbrirArchivo("Abrir archivo", "", "", True)
             If rut <> "" Then
@@ -330,7 +330,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub AlmacenMecaluxMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlmacenMecaluxMenuItem_Click(sender As Object, e As EventArgs) Handles AlmacenMecaluxMenuItem.Click
         StrT.Datos.Almacen.Mecalux.PantallaLista(Me)
     End Sub
 
@@ -410,7 +410,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub A3ErpCarteraMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub A3ErpCarteraMenuItem_Click(sender As Object, e As EventArgs) Handles A3ErpCarteraMenuItem.Click
         Try
             ClNexus.PantallaCartera()
 
@@ -419,12 +419,12 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub VehiculosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VehiculosMenuItem_Click(sender As Object, e As EventArgs) Handles VehiculosMenuItem.Click
         _ST.Core.Empresa.Vehiculos.WinPantallaMaestro(Me)
     End Sub
 
 
-    Private Sub CambiarMotorInformesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CambiarMotorInformesMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarMotorInformesMenuItem.Click
         Try
             ' Only the exact, case-sensitive text "DX" or "VA" changes the engine. Anything else
             ' leaves it as it was, including Cancel, which returns an empty string.
@@ -444,7 +444,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub AlmacenPorSaldosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlmacenPorSaldosMenuItem_Click(sender As Object, e As EventArgs) Handles AlmacenPorSaldosMenuItem.Click
         Try
             StrT.Datos.Almacen.PorSaldos.PantallaStock(Me)
 
@@ -454,7 +454,7 @@ Partial Public Class FMain
     End Sub
 
 #Region "Casación ventas"
-    Private Sub LíneasCalculadasEnAlbaranesToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LíneasCalculadasEnAlbaranesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LíneasCalculadasEnAlbaranesToolStripMenuItem.Click
         Try
             _ST.Core.Empresa.Docs.AlbV.LineasCalculadas.WinPantallaMaestro(Me)
 
@@ -463,7 +463,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ExpedientesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExpedientesMenuItem_Click(sender As Object, e As EventArgs) Handles ExpedientesMenuItem.Click
         Try
             _Sesion.Expedientes.WinPantallaMaestro(Me)
 
@@ -472,7 +472,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub DefinicionMaestrosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DefinicionMaestrosMenuItem_Click(sender As Object, e As EventArgs) Handles DefinicionMaestrosMenuItem.Click
         Try
             _Sesion.CargaMaestros.WinPantallaMaestro(Me)
 
@@ -481,7 +481,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub CasacionAlbaranesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CasacionAlbaranesMenuItem_Click(sender As Object, e As EventArgs) Handles CasacionAlbaranesMenuItem.Click
         StrT.Doc.AlbV.MostrarCasacion(Me)
     End Sub
 
@@ -489,7 +489,7 @@ Partial Public Class FMain
 #End Region
 
 #Region "Edicom"
-    Private Sub EdiImportarRecadvMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EdiImportarRecadvMenuItem_Click(sender As Object, e As EventArgs) Handles EdiImportarRecadvMenuItem.Click
         Try
             ' The import returns False when any confirmation fails, and the details are written to
             ' the configured log.
@@ -512,12 +512,12 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ImportarDeSGIMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImportarDeSGIMenuItem_Click(sender As Object, e As EventArgs) Handles ImportarDeSGIMenuItem.Click
         StrT.Doc.AlbV.ImportarDeSGI()
     End Sub
 #End Region
 
-    Private Sub StrMailMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StrMailMenuItem_Click(sender As Object, e As EventArgs) Handles StrMailMenuItem.Click
         Try
             ' The mail manager uses the current core connection, and the mail window opens
             ' modally.
@@ -530,7 +530,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub ZalsaNiaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ZalsaNiaMenuItem_Click(sender As Object, e As EventArgs) Handles ZalsaNiaMenuItem.Click
         Try
             ' Only "1" or "2" act. Cancel, or any other input, shows "Cancelado".
             Dim s As String = InputBox("1: Definición de archivos XML con tableros de control" + ControlChars.NewLine + "2: Definición de rutas de acceso y permisos")
@@ -553,7 +553,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub MrpMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MrpMenuItem_Click(sender As Object, e As EventArgs) Handles MrpMenuItem.Click
         Try
             _Sesion.MRP.WinPantallaMRP(Me)
 
@@ -562,7 +562,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub InformesDefinirMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub InformesDefinirMenuItem_Click(sender As Object, e As EventArgs) Handles InformesDefinirMenuItem.Click
         Try
             ' Of the two options, only "4" acts. Option "1" is informational, because reports are
             ' defined in StrInformes.
@@ -589,7 +589,7 @@ Partial Public Class FMain
     ''' Visibility is worked out again each time the menu drops down, so the define item follows the
     ''' current administrator check. The click handler checks again on its own.
     ''' </summary>
-    Private Sub InformesMenuItem_DropDownOpening(sender As Object, e As EventArgs)
+    Private Sub InformesMenuItem_DropDownOpening(sender As Object, e As EventArgs) Handles InformesMenuItem.DropDownOpening
         Try
             If _ST.Core.Sistema.EsAdministrador(True, "") Then
                 InformesDefinirMenuItem.Visible = True
