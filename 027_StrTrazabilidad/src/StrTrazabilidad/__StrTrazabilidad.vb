@@ -94,6 +94,9 @@ Public Class __StrTrazabilidad
                     End
                 End If
 
+                ' A core given from outside (AUTH, StrAuth) has not set up the session's variables yet.
+                If _Sesion Is Nothing AndAlso IniciarVariablesSistema() Then _Conectado = True
+
                 ' The schema check only runs when no user was given at startup.
                 If EsUsuarioDado Then
                 Else
