@@ -4,9 +4,7 @@ Public Class PesoPaletTests
     <Fact>
     Public Sub ElPesoBrutoDelPaletSeLeeDeLaBasculaDelPuestoYSeGraba()
         Using b As New Base
-            Dim archivo = IO.Path.GetTempFileName()
-            IO.File.WriteAllText(archivo, "512.4")
-            Dim bascula As New BasculaTcp.Bascula(0, archivo)
+            Dim bascula As New BasculaTcp.Bascula(0) With {.Peso = 512.4D}
             Try
                 b.Sql("DELETE FROM TB_BASCULAS")
                 b.Sql("DELETE FROM TB_BASCULAS_TIPOS")
@@ -32,7 +30,6 @@ Public Class PesoPaletTests
                 Assert.Equal(37D, CDec(b.Valor("SELECT TARA FROM ELEM_RECEPCION")))
             Finally
                 bascula.Parar()
-                IO.File.Delete(archivo)
             End Try
         End Using
     End Sub

@@ -169,7 +169,7 @@ End Class
 Public Class StrGrid
     Inherits WF.UserControl
 
-    Public ReadOnly Property StrGr As New StrDataGr With {.Dock = WF.DockStyle.Fill}
+    Public ReadOnly Property StrGr As New StrDataGr With {.Dock = WF.DockStyle.Fill, .AllowUserToAddRows = False}
     Private ReadOnly _titulo As New WF.Label With {.Dock = WF.DockStyle.Top, .Height = 20, .Visible = False}
     Private ReadOnly _pie As New WF.Label With {.Dock = WF.DockStyle.Bottom, .Height = 20, .Visible = False, .TextAlign = ContentAlignment.MiddleRight}
     Private ReadOnly _sumas As New Dictionary(Of Integer, String)
