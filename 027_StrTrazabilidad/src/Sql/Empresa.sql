@@ -4160,6 +4160,7 @@ CREATE TABLE TB_TIPOS_PALET (
 CREATE TABLE TB_TIPOS_TERCERO (
     COD_TIPO_TERCERO varchar(3) NOT NULL,
     DS_TIPO varchar(100),
+    CLASIFICACION varchar(20),
     UsuarioCrea varchar(20),
     FechaCrea datetime,
     UsuarioModifica varchar(20),
