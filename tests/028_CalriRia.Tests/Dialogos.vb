@@ -26,7 +26,11 @@ Public Class CerradorDialogos
             Dim accion As Action(Of Form) = Nothing
             If Acciones.TryGetValue(f.GetType.Name, accion) Then
                 Acciones.Remove(f.GetType.Name)
-                accion(f)
+                Try
+                    accion(f)
+                Catch ex As Exception
+                    Vistos.Add(ex.ToString)
+                End Try
                 Continue For
             End If
             Dim campo = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)

@@ -475,6 +475,21 @@ CREATE TABLE ELEM_RECEPCION (
     TipoCaja varchar(20),
     TaraCajas decimal(18,4),
     TaraUnidades decimal(18,4),
+    COD_PERSONAL varchar(20),
+    COSTE_DESH_KG decimal(18,4),
+    CodArticuloCaja varchar(20),
+    CodArticuloPalet varchar(20),
+    FAMILIA varchar(50),
+    FechaCong datetime,
+    Fecha_Nacimiento datetime,
+    Fecha_PREF datetime,
+    OpDestino varchar(20),
+    OpOrigen varchar(20),
+    OtDestino varchar(20),
+    OtOrigen varchar(20),
+    SeriePrDestino varchar(20),
+    TaraOrigen decimal(18,4),
+    UsuCrea varchar(20),
     PRIMARY KEY (ID)
 );
 
