@@ -171,6 +171,9 @@ CREATE TABLE ARTICULOS (
     DIAS_PREF int,
     PORC_TASA decimal(18,4),
     MESES_CADUCIDAD_CONG int,
+    CH_PESO_FIJO bit,
+    PESO_FIJO decimal(18,4),
+    TIPOS_CAJA varchar(100),
     PRIMARY KEY (Cod_Articulo)
 );
 
