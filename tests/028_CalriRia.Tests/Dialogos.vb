@@ -9,6 +9,7 @@ Public Class CerradorDialogos
     Public ReadOnly Vistos As New List(Of String)
     ' What the user does in a window of the given type name instead of closing it.
     Public ReadOnly Acciones As New Dictionary(Of String, Action(Of Form))
+    Private ReadOnly _enCurso As New HashSet(Of Form)
 
     Public Sub New()
         AddHandler _t.Tick, AddressOf Cerrar
@@ -22,15 +23,20 @@ Public Class CerradorDialogos
 
     Private Sub Cerrar(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If Not f.Modal Then Continue For
+            If Not f.Modal OrElse _enCurso.Contains(f) Then Continue For
             Dim accion As Action(Of Form) = Nothing
             If Acciones.TryGetValue(f.GetType.Name, accion) Then
                 Acciones.Remove(f.GetType.Name)
-                Try
-                    accion(f)
-                Catch ex As Exception
-                    Vistos.Add(ex.ToString)
-                End Try
+                _enCurso.Add(f)
+                ' Run after this tick, so that windows it opens are closed by later ticks.
+                f.BeginInvoke(Sub()
+                                  Try
+                                      accion(f)
+                                  Catch ex As Exception
+                                      Vistos.Add(ex.ToString)
+                                  End Try
+                                  _enCurso.Remove(f)
+                              End Sub)
                 Continue For
             End If
             Dim campo = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
