@@ -1210,11 +1210,11 @@ Public Class FMatanzaPorcinoPesaje
     End Sub
 
     Private Sub CoTara_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CoTara.KeyPress
-        __Eventos.KeyPress_CorrigeComa(e)
+        SW.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
     Private Sub TBruto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TPesoBruto.KeyPress
-        __Eventos.KeyPress_CorrigeComa(e)
+        SW.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
     Private Sub LActualClasificacion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LActualClasificacion.Click
@@ -1365,7 +1365,7 @@ Public Class FMatanzaPorcinoPesaje
             If ConectarDbBizerba() Then
                 _BizerbaActivada = True
                 BActivarBizerbaST.Text = "Detener BIZERBA ST"
-                CambiarColor(Me, Me.BackColor, Color.LightGreen)
+                SW.Form.Control.CambiarColor(Me, Me.BackColor, Color.LightGreen)
                 ' 0 or a missing value falls back to 2000 ms.
                 Dim x As Integer = _ST.Core.ParametroConfiguracion("MatP_BizTimer_ms").A_Integer
                 If x <= 0 Then x = 2000
@@ -1388,7 +1388,7 @@ Public Class FMatanzaPorcinoPesaje
             TimerBizerbaST.Stop()
             InfoLista("Timer detenido")
             BActivarBizerbaST.Text = "Activar BIZERBA ST"
-            CambiarColor(Me, Me.BackColor, Color.FromKnownColor(KnownColor.Control))
+            SW.Form.Control.CambiarColor(Me, Me.BackColor, Color.FromKnownColor(KnownColor.Control))
             LTimer.Visible = False
             BRepetir.Visible = False
             Return True

@@ -109,7 +109,7 @@ Namespace StrTrazabilidad
                             _NumeroCanal = CInt(respuesta)
                             If _NumeroCanal > 0 Then
                                 Select Case _Operacion
-                                    Case TiposOperacion.Despiece, TiposOperacion.PT
+                                    Case TiposOperacion.Piezas, TiposOperacion.PT
                                         IdOrigen = ST.Core.Empresa.MatV.Partidas.Lineas.DimeIdElem(_NumeroCanal)
 
                                 End Select
@@ -282,7 +282,7 @@ Namespace StrTrazabilidad
                     End If
                 End If
 
-                en.AsignarDatosBasicos(Visor1.Logistica, EstadoActual, CodOrigen, CodDestino, fecha, fecha, CodAlmacen:=SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleOrigen), CodSubAlmacen:=SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleDestino), Lote:=Lote, Loc:=Parte, LoteCompra:=Visor1.Logistica.LineaParte, IdOrigen:=IdDestino, Lote2:=Lote2, CodClasificacion:="", Centro:=_CentroCosteDestino, Provisional:=ChProvisional.Checked)
+                en.AsignarDatosBasicos(Visor1.Logistica, EstadoActual, CodOrigen, CodDestino, fecha, fecha, OrigenDetalle:=SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleOrigen), DestinoDetalle:=SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleDestino), Lote_Origen:=Lote, ParteOri:=Parte, LineaParteOri:=Visor1.Logistica.LineaParte, Id_Inicial:=IdDestino, Lote2:=Lote2, CentroCosteDes:=_CentroCosteDestino, Provisional:=ChProvisional.Checked)
 
                 If Not LCliente.Text = "" Then
                     en.CodCliente = LCliente.Text
@@ -343,7 +343,7 @@ Namespace StrTrazabilidad
                         ' Only goods receipt sets a label count, from N_ETI_RECEPCION. Other
                         ' operations pass 0.
                         NumEtiquetas = SL.__DB.__A_Integer(ST.Core.Empresa.Articulos.ValorCampo(en.Logistica.CodArticulo, "N_ETI_RECEPCION"))
-                        en.AsignarDatosCompra((LFecha.Text), _CodProveedor, _CodPedidoCompra, LineaAlbaran, PartidaT:=_PartidaT, CodClasificacion:=CoClasificacion.Text.Trim)
+                        en.AsignarDatosCompra((LFecha.Text), _CodProveedor, _CodPedidoCompra, LineaAlbaran, PartidaT:=_PartidaT, Clasificacion:=CoClasificacion.Text.Trim)
                     Case TiposOperacion.PT
                         ContadorDespiece = AsignarContadorDespiece(Despiece, codArticulo, en, Cont_ET, CodArticuloCajaProceso)
                         If ContadorDespiece Then
@@ -394,7 +394,7 @@ Namespace StrTrazabilidad
                     Dim Borrado As Boolean = False
 
                     If ST.Core.ParametroConfiguracion("BorrarPiezasMaestro").A_Boolean Then
-                        Borrado = ST.Core.Empresa.ProduccionElementos.BorrarElemento(ST.Core.Puesto, False, , , , , True, TablaPiezas:=TablaPiezas)
+                        Borrado = ST.Core.Empresa.ProduccionElementos.BorrarElemento(ST.Core.Puesto, False, , , , , True, tablaDatos:=TablaPiezas)
                     End If
 
                     If Not Borrado Then
@@ -599,7 +599,7 @@ Namespace StrTrazabilidad
                     If OmitirEtiqueta OrElse EtiquetadoDesactivado Then
                         LInfo.Text = "Etiqueta omitida"
                     Else
-                        en.SacarEtiqueta(DimeTipoEti, codEtiqueta, , NumEtiquetas, Tabla, LInfoCom, PreguntaCopias:=PreguntaCopias)
+                        en.SacarEtiqueta(DimeTipoEti, codEtiqueta, , NumEtiquetas, Tabla, LInfoCom, OmitirPreguntarNumeroEtiquetas:=Not PreguntaCopias)
                     End If
 
                     If Me._FlejadoModBusTCP IsNot Nothing Then

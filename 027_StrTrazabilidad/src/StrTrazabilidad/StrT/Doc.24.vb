@@ -216,7 +216,7 @@ Namespace StrTrazabilidad.StrT
 
         Public Class Ofertas
 
-            Public Shared Function PantallaNuevo(ByVal EsCompra As Boolean, Optional ByRef FormPadre As Form = Nothing) As Boolean
+            Public Shared Function PantallaNuevo(ByVal EsCompra As Boolean, Optional ByRef FormPadre As System.Windows.Forms.Form = Nothing) As Boolean
                 Try
 
                     Dim Doc As New Doc
@@ -234,7 +234,7 @@ Namespace StrTrazabilidad.StrT
 
             End Function
 
-            Public Shared Function PantallaEditar(ByVal EsCompra As Boolean, ByVal Id As Integer, Optional ByRef FormPadre As Form = Nothing) As Boolean
+            Public Shared Function PantallaEditar(ByVal EsCompra As Boolean, ByVal Id As Integer, Optional ByRef FormPadre As System.Windows.Forms.Form = Nothing) As Boolean
                 Try
 
                     Dim Doc As New Doc
@@ -322,7 +322,7 @@ Namespace StrTrazabilidad.StrT
             End Function
 
 
-            Public Shared Function DimeValorCamposL(ByVal Parte As String, ByVal CodArticulo As String, ByVal Campos As String, ByVal EsPT As Boolean) As Object()
+            Public Shared Function DimeValorCamposL(ByVal Parte As String, ByVal CodArticulo As String, ByVal Campos As String, Optional ByVal EsPT As Boolean = False) As Object()
                 Try
                     Dim Linea As Integer = DimeLinea(Parte, CodArticulo, EsPT)
 
@@ -336,7 +336,7 @@ Namespace StrTrazabilidad.StrT
                 End Try
             End Function
 
-            Public Shared Function DimeValorCamposL(ByVal Parte As String, ByVal Linea As Integer, ByVal Campos As String, ByVal EsPT As Boolean) As Object()
+            Public Shared Function DimeValorCamposL(ByVal Parte As String, ByVal Linea As Integer, ByVal Campos As String, Optional ByVal EsPT As Boolean = False) As Object()
                 Try
 
                     Dim Sql As String = "SELECT " & Campos
@@ -390,7 +390,7 @@ Namespace StrTrazabilidad.StrT
                 End Try
             End Function
 
-            Public Shared Function MostrarPantallaLista(Optional ByVal FormPadre As Form = Nothing, Optional TipoParte_DFP As String = "D") As Boolean
+            Public Shared Function MostrarPantallaLista(Optional ByVal FormPadre As System.Windows.Forms.Form = Nothing, Optional TipoParte_DFP As String = "D") As Boolean
                 Try
 
                     If _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "ACCESO_TRANSFORMACION") = False Then
@@ -401,7 +401,7 @@ Namespace StrTrazabilidad.StrT
                     ' child tagged PARTES_LISTA, and nothing opens if that child is already
                     ' loaded.
                     If FormPadre Is Nothing Then
-                        Dim F As New StrTrazabilidad.StrT.FPartes
+                        Dim F As New StrTrazabilidad.FPartes
                         F.WindowState = FormWindowState.Maximized
                         F.Tipo_DFP = TipoParte_DFP
                         F.ShowDialog()
@@ -409,7 +409,7 @@ Namespace StrTrazabilidad.StrT
                     Else
                         Dim KeyForm As String = "PARTES_LISTA"
                         If SW.Form.MDI.EstaCargado(FormPadre, KeyForm) = False Then
-                            Dim F As New StrTrazabilidad.StrT.FPartes
+                            Dim F As New StrTrazabilidad.FPartes
                             F.WindowState = FormWindowState.Maximized
                             F.Tag = KeyForm
                             F.MdiParent = FormPadre
@@ -429,7 +429,7 @@ Namespace StrTrazabilidad.StrT
 #Region "PantallasOrigen"
 
             Public Shared Function PantallaNuevo(ByVal EsCompra As Boolean,
-                                                 Optional ByRef FormPadre As Form = Nothing,
+                                                 Optional ByRef FormPadre As System.Windows.Forms.Form = Nothing,
                                                  Optional CodTercero As String = "",
                                                  Optional Fecha As String = "") As Boolean
                 Try
@@ -449,7 +449,7 @@ Namespace StrTrazabilidad.StrT
 
             End Function
 
-            Public Shared Function PantallaEditar(ByVal EsCompra As Boolean, ByVal Id As Integer, Optional ByRef FormPadre As Form = Nothing) As Boolean
+            Public Shared Function PantallaEditar(ByVal EsCompra As Boolean, ByVal Id As Integer, Optional ByRef FormPadre As System.Windows.Forms.Form = Nothing) As Boolean
                 Try
 
                     Dim Doc As New Doc
