@@ -9,7 +9,7 @@ Imports System.Text.RegularExpressions
 Public Class Base
     Implements IDisposable
 
-    Private Shared _hecho As Boolean
+    Private Shared _hecho, _estructura As Boolean
     Public ReadOnly Core As __Core
     Public ReadOnly Dialogos As New CerradorDialogos
     Private ReadOnly _formularios As New List(Of Form)
@@ -32,6 +32,8 @@ Public Class Base
         Assert.True(ident.Autenticar("ADMIN", "admin"))
         Core = New __Core(New __Conexion(Nothing, ident, dbS, Nothing, "G_Maestros", __Listados.__EstructuraListadosStrTrazabilidad(), ""))
         Assert.True(Core.ConectarEmpresa("EMP1"))
+        ' The structure check the program offers at its start makes the framework's tables (events, links).
+        If Not _estructura Then _estructura = Core.Conexion.ComprobarEstructura()
         ' The workstation of this machine in S_Puestos, as 027's start sets it.
         Core.Puesto = "001"
     End Sub

@@ -198,7 +198,13 @@ CREATE TABLE ContratosCab (
     Moneda varchar(5),
     IdTipo int,
     TipoTercero varchar(20),
-    CodCentro varchar(20)
+    CodCentro varchar(20),
+    NumLineas int,
+    CambioEur decimal(18,4),
+    ImporteEur decimal(18,4),
+    NumAlbaranes int,
+    ImporteAlb decimal(18,4),
+    Porcentaje decimal(18,4)
 );
 
 CREATE TABLE ContratosLin (
@@ -274,7 +280,9 @@ CREATE TABLE ContratosTipos (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
-    Observacion text
+    Observacion text,
+    Compras bit,
+    Ventas bit
 );
 
 CREATE TABLE DocLineasCalc (

@@ -615,10 +615,19 @@ namespace DevExpress.XtraEditors
         public new RepositoryItemRadioGroup Properties => (RepositoryItemRadioGroup)base.Properties;
         public event EventHandler SelectedIndexChanged;
         protected override Control CreateInner() => new TableLayoutPanel();
+        // Items may share a value (several without one): the item chosen stands while its value is the edit value.
+        int indice = -1;
         public int SelectedIndex
         {
-            get => Properties.Items.GetItemIndexByValue(EditValue);
-            set => EditValue = value >= 0 && value < Properties.Items.Count ? Properties.Items[value].Value : null;
+            get => indice >= 0 && indice < Properties.Items.Count && Equals(Properties.Items[indice].Value, EditValue) ? indice : Properties.Items.GetItemIndexByValue(EditValue);
+            set
+            {
+                int antes = SelectedIndex;
+                indice = value >= 0 && value < Properties.Items.Count ? value : -1;
+                object v = indice >= 0 ? Properties.Items[indice].Value : null;
+                if (Equals(v, EditValue)) { if (antes != indice) { UpdateDisplay(); OnEditValueChanged(); } }
+                else EditValue = v;
+            }
         }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); SelectedIndexChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this); }
         protected internal override void OnPropertiesChanged()
@@ -636,7 +645,7 @@ namespace DevExpress.XtraEditors
             {
                 var item = Properties.Items[i]; int idx = i;
                 var rb = new RadioButton { Text = item.Description, Enabled = item.Enabled, AutoSize = false, Dock = DockStyle.Fill, Tag = item };
-                rb.CheckedChanged += (s, e) => { if (!Syncing && rb.Checked) SetValueFromInner(Properties.Items[idx].Value); };
+                rb.CheckedChanged += (s, e) => { if (!Syncing && rb.Checked) { indice = idx; SetValueFromInner(Properties.Items[idx].Value); } };
                 p.Controls.Add(rb, i % cols, i / cols);
             }
             p.ResumeLayout();
