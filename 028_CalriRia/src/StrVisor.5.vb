@@ -110,7 +110,7 @@ Partial Public Class StrVisor
 
     Public Function IniciarVisor(core_ As __Core,
                                  tipoRegistroDefecto_ As tiposRegistro,
-                                 destararUnidades As Boolean) As Boolean
+                                 Optional destararUnidades As Boolean = False) As Boolean
         Try
             _tipoRegistroDefecto = tipoRegistroDefecto_
             Call Me.IniciarBasculas(core_)

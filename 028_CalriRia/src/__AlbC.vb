@@ -361,9 +361,9 @@ Partial Public Class __Core
                                       udPed As Double,
                                       kgPed As Double,
                                       udAlb As Double,
-                                      kgAlb As Double,
-                                      udPrecio As String,
-                                      precioDiv As Double,
+                                      Optional kgAlb As Double = 0,
+                                      Optional udPrecio As String = "",
+                                      Optional precioDiv As Double = 0,
                                       Optional ByRef respPrecioEur As Double = Nothing,
                                       Optional campos As String() = Nothing,
                                       Optional valores As Object() = Nothing) As Boolean

@@ -137,7 +137,7 @@ Partial Public Class __Core
                     End Try
                 End Function
 
-                Public Function AplicarTasas(ByVal CodPedido As String, ByRef CodTercero As String, ByRef CodCentro As String, ByRef TipoTercero As String, Optional ByVal NoDarMensajes As Boolean = False, Optional ByVal ForzarBorrarAntesTasasExistentes As Boolean = False) As Boolean
+                Public Function AplicarTasas(ByVal CodPedido As String, Optional ByRef CodTercero As String = "", Optional ByRef CodCentro As String = "", Optional ByRef TipoTercero As String = "", Optional ByVal NoDarMensajes As Boolean = False, Optional ByVal ForzarBorrarAntesTasasExistentes As Boolean = False) As Boolean
 
                     Try
 

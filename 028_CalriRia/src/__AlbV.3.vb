@@ -18,10 +18,10 @@ Partial Public Class __Core
 				Public Function GrabarCabecera( _
 				ByVal Accion_VD As String, _
 				ByVal CodCliente As String, _
-				ByVal CodCentro As String, _
-				ByVal FechaPedido As Date, _
-				ByVal FechaEntrega As Date, _
-				ByVal TipoTercero As String, _
+				Optional ByVal CodCentro As String = "", _
+				Optional ByVal FechaPedido As Date = Nothing, _
+				Optional ByVal FechaEntrega As Date = Nothing, _
+				Optional ByVal TipoTercero As String = "", _
 				Optional ByVal Divisa As String = "", _
 				Optional ByRef rRegIva As String = "", _
 				Optional ByRef HoraReparto As Integer = 0, _

@@ -99,7 +99,7 @@ Partial Public Class __Core
             ''' An exact code with a name is returned at once. Otherwise a LIKE search on code or
             ''' name is listed for selection. Empty input returns "".
             ''' </summary>
-            Public Function Preguntar(Pregunta As String, MultiSeleccion As Boolean, Optional CodArticuloDefecto As String = "") As String
+            Public Function Preguntar(Optional Pregunta As String = "", Optional MultiSeleccion As Boolean = False, Optional CodArticuloDefecto As String = "") As String
                 Try
                     If Pregunta = "" Then Pregunta = "Introduzca ARTICULO:"
                     Dim Articulo As String = InputBox(Pregunta, , CodArticuloDefecto)

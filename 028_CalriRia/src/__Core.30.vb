@@ -21,6 +21,21 @@ Partial Public Class __Core
                     CR
                     PT
                     ER
+                    ' Names 027 uses: the same kinds of record under its names, and the kinds the list above lacks.
+                    SinDefinir = __
+                    Unidades = PZ
+                    Cajas = CJ
+                    Palets = PL
+                    UnidadesPallet = 9
+                    Camiones = 10
+                    SemiRemolque = 11
+                    Desglose = 12
+                    ParteCajas = 13
+                    ParteMas = 14
+                    ParteNumero = 15
+                    ParteUnidad = 16
+                    ParteKilos = 17
+                    ParteBultos = 18
                 End Enum
 
                 Public Function DimeTipoRegistro(ByVal tipo As String) As tiposRegistro
@@ -69,6 +84,15 @@ Partial Public Class __Core
                 PesajePiezas = 3
                 PesajeProducto = 4
                 ExpedicionLector = 5
+                ' Names 027 uses.
+                Sacrificio = Matanza
+                Transformacion = EntradaTransf
+                PesajeSalidaPieza = PesajePiezas
+                PesajeSalidaProducto = PesajeProducto
+                Expedicion = ExpedicionLector
+                RecepcionDespiece = 6
+                Pesaje = 7
+                EscaneoEntrada = 8
             End Enum
         End Class
 

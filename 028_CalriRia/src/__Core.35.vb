@@ -17,6 +17,12 @@ Partial Public Class __Core
                 Recepcion
                 Producto
                 Deposito
+                ' Names 027 uses.
+                Matanza = Sacrificio
+                Compra = Recepcion
+                Transformacion = 4
+                Piezas = 5
+                SCADA = 6
             End Enum
             ''' <summary>
             ''' Appends origin and destination fields to campos and valores, and always returns

@@ -33,7 +33,7 @@ Partial Public Class __Core
             ''' lot, lot 2 and expiry. Returns False for an empty codPalet or on any error, and
             ''' otherwise returns the result of ImprimeEtiqueta.
             ''' </summary>
-            Public Function SacarEtiquetaAgrupacion(codPalet As String, codPedidoVenta As String, usarDatosProcesados As Boolean, Optional ByVal ean128FechaCad As String = "", Optional ByRef codEtiqueta As String = "", Optional ByVal esCaja As Boolean = False, Optional ByVal codArticuloAgrupacion As String = "", Optional ByVal etiquetadora As Integer = 0) As Boolean
+            Public Function SacarEtiquetaAgrupacion(codPalet As String, Optional codPedidoVenta As String = "", Optional usarDatosProcesados As Boolean = False, Optional ByVal ean128FechaCad As String = "", Optional ByRef codEtiqueta As String = "", Optional ByVal esCaja As Boolean = False, Optional ByVal codArticuloAgrupacion As String = "", Optional ByVal etiquetadora As Integer = 0) As Boolean
                 Try
                     Dim nombreFormato As String = ""
                     Dim grupArea As String = ""

@@ -565,7 +565,7 @@ Partial Public Class __Core
                 End Try
             End Function
 
-            Public Function WinPantallaSeleccionarTercero(ByVal CasillaTexto As TextBox, ByVal FiltrarConTextoCasilla As Boolean, ByVal MultiSeleccion As Boolean,
+            Public Function WinPantallaSeleccionarTercero(Optional ByVal CasillaTexto As TextBox = Nothing, Optional ByVal FiltrarConTextoCasilla As Boolean = False, Optional ByVal MultiSeleccion As Boolean = False,
                                                           Optional ByVal CamposAMostrar As String = "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION",
                                                           Optional ByVal CondicionAdicional As String = "", Optional Situacion As String = "A",
                                              Optional ByVal LabelDescripcion As Control = Nothing) As String

@@ -12,6 +12,8 @@ Partial Public Class __Core
                 Cliente
                 Proveedor
                 Todos
+                ' Name 027 uses: no basic type.
+                Ninguno = 3
             End Enum
 
             'Eventos
@@ -560,7 +562,7 @@ Partial Public Class __Core
                     Return DialogResult.Cancel
                 End Try
             End Function
-            Public Function WinSeleccionarCodigo(ByVal CasillaTexto As Control, ByVal MultiSeleccion As Boolean, Optional ByVal TipoCorto As String = "", Optional ByVal LDescripcion As Control = Nothing) As String
+            Public Function WinSeleccionarCodigo(ByVal CasillaTexto As Control, Optional ByVal MultiSeleccion As Boolean = False, Optional ByVal TipoCorto As String = "", Optional ByVal LDescripcion As Control = Nothing) As String
                 Try
                     Dim Filtro As String = ""
                     If TipoCorto <> "" Then

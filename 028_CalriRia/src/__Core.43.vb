@@ -267,7 +267,7 @@ Partial Public Class __Core
 
             End Function
 
-            Public Function Seleccionar(Tipo As String, Optional Multiseleccion As Boolean = False, Optional SeleccionarCodigo As Boolean = False) As String
+            Public Function Seleccionar(Optional Tipo As String = "", Optional Multiseleccion As Boolean = False, Optional SeleccionarCodigo As Boolean = False) As String
                 Try
                     Dim strSQL, resp, campoReturn As String
                     ' With SeleccionarCodigo the code is returned together with the name;

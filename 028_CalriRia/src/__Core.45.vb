@@ -435,7 +435,7 @@ Partial Public Class __Core
 				Return ValorCampo_s(codArticulo, "TIPO_PRECIO", False).A_Integer
 			End Function
 
-			Public Function DimeCaducidades(codArticulo As String, codTercero As String, ByRef diasCadFresco As Integer, ByRef mesesCadCongelado As Integer, ByRef diasConsumoPref As Integer) As Boolean
+			Public Function DimeCaducidades(codArticulo As String, codTercero As String, ByRef diasCadFresco As Integer, ByRef mesesCadCongelado As Integer, Optional ByRef diasConsumoPref As Integer = 0) As Boolean
 				Try
 					Dim sql As String = "SELECT DIAS_CADUCIDAD_FRESCO,MESES_CADUCIDAD_CONG,DIAS_PREF"
 					Dim v = _core.dbE.DimeValorCampos(sql & ",FAMILIA FROM ARTICULOS WHERE COD_ARTICULO='" & Replace(codArticulo, "'", "''") & "'")

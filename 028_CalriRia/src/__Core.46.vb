@@ -179,7 +179,7 @@ Partial Public Class __Core
 
             Dim _core As __Core
 
-            Friend WithEvents _Tipos As __FormulasTipos
+            Public WithEvents _Tipos As __FormulasTipos
             Friend WithEvents _Lineas As __FormulasLineas
 
             Sub New(core_ As __Core)
@@ -299,7 +299,7 @@ Partial Public Class __Core
 
         End Class
 
-        Friend Class __FormulasTipos
+        Public Class __FormulasTipos
             Inherits __Maestro
 
             Sub New(Cnx As __Conexion)

@@ -271,6 +271,14 @@ Partial Public Class __Core
                 AlbCL = 20
                 StrTrazabilidad = 21
                 MRP = 22
+                ' Lists 027 names.
+                Articulos = Arti
+                Cabecera = 23
+                Linea = 24
+                Lineas = 25
+                Seleccion = 26
+                MrpLinea = 27
+                MatPlanificacion = 28
             End Enum
 
 #End Region

@@ -702,7 +702,7 @@ Partial Public Class __Core
 			Inherits __Maestro
 			Private _core As __Core
 			Public Sub New(core_ As __Core)
-				MyBase.New(core_.Conexion, "Monedas", __Maestro.Crear_DD("T_Monedas", "MON", "", "Moneda", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 5), "Monedas")
+				MyBase.New(core_.Conexion, "Monedas", __Maestro.Crear_DD("T_Monedas", "MON", "", "Moneda", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 5), "Monedas", 300, NorsaNia.__Conexion.BasesDeDatos.Sistema)
 				_core = core_
 			End Sub
 		End Class

@@ -296,7 +296,7 @@ Partial Public Class __Core
         End Function
 
         Function Seleccionar(ByVal CasillaTexto As System.Windows.Forms.Control, ByVal SSQL As String, ByVal Titulo As String,
-                                    ByVal MultiSeleccion As Boolean,
+                                    Optional ByVal MultiSeleccion As Boolean = False,
                                     Optional ByVal LDescripcion As System.Windows.Forms.Control = Nothing,
                                     Optional ByRef RespDescripcion As String = "") As String
             Try

@@ -121,6 +121,31 @@ Partial Public Class __Core
                 Variables = 16
                 Recolocada = 17
                 InternaCaja = 18
+                ' Names 027 uses: the same labels under its names, and the kinds the list above lacks.
+                Caja = Agrupacion_caja
+                Palet = Agrupacion_palet
+                Agrupacion = Agrupacion_caja
+                EtiquetaCaja = Agrupacion_caja
+                EtiquetaPalet = Agrupacion_palet
+                Individual = Pieza
+                Elemento = Pieza
+                EtiProd = Producto
+                ET_Generica = Generica
+                Normal = Generica
+                Nada = Sin_definir
+                Transformacion = Despiece
+                Preparacion = Picking
+                IngresoMercancia = Recepcion
+                ETIQ_MP = Recepcion
+                Articulos = Articulo
+                Albaranes_Compra_Salida = 19
+                Ubicacion = 20
+                Primera = 21
+                PaletKJ = 22
+                FechaVentaLote = 23
+                ExpedicionGrande = 24
+                Envasado = 25
+                Devolucion = 26
             End Enum
 
             Public Function CargarDatoEtiquetadora(ByRef numeroEtiquetadora As Int32) As Boolean
@@ -505,7 +530,7 @@ Partial Public Class __Core
                                ByRef BVerEtiqueta_ As System.Windows.Forms.Button,
                                ByRef CoEtiquetadora_ As System.Windows.Forms.ComboBox,
                                LKj_ As System.Windows.Forms.Label,
-                               Tipo_ As TiposEtiqueta)
+                               Optional Tipo_ As TiposEtiqueta = TiposEtiqueta.Generica)
 
                     _core = core_
                     _coEtiqueta = CoEtiqueta_

@@ -32,6 +32,10 @@ Partial Public Class __Core
             Buñol = 0
             Cheste = 1
             Tarancon = 2
+            ' Plants 027 names.
+            Tejeria = 3
+            Planta = 4
+            Granja = 5
         End Enum
         ''' <summary>
         ''' Creates a supplier and a GN-type farm site for each non-deleted farm, or only for the

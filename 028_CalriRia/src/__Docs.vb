@@ -134,12 +134,12 @@ Partial Public Class __Docs
         ''' back filled with looked-up or calculated values.
         ''' </summary>
         Public Function GrabarLinea(ByRef CodPedido As String,
-                                    Fecha As DateTime,
-                                    ByRef CodArt As String,
-                                    ByRef CodTercero As String,
-                                    ByRef CodCentro As String,
-                                    TipoTercero As String,
-                                    ByRef RegIva As String,
+                                    Optional Fecha As DateTime = Nothing,
+                                    Optional ByRef CodArt As String = "",
+                                    Optional ByRef CodTercero As String = "",
+                                    Optional ByRef CodCentro As String = "",
+                                    Optional TipoTercero As String = "",
+                                    Optional ByRef RegIva As String = "",
                                     Optional ByRef UdsPedido As Decimal = 0,
                                     Optional ByRef KgsPedido As Double = 0,
                                     Optional ByRef Precio As Double = 0,

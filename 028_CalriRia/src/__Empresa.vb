@@ -141,7 +141,7 @@ Partial Public Class __Core
                         Return False
                     End Try
                 End Function
-                Public Function WinPantallaExpedicionPorId(ByVal CodPedido As String, Optional id As String = "") As Boolean
+                Public Function WinPantallaExpedicionPorId(Optional ByVal CodPedido As String = "", Optional id As String = "") As Boolean
                     Try
                         ' If PreguntarCodPedido returns False, nothing opens.
                         If Not _core.Empresa.Docs.AlbV.PreguntarCodPedido(CodPedido, "") Then Return False

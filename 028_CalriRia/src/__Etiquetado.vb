@@ -306,7 +306,7 @@ Partial Public Class __Core
             ''' "-Predeterminada-" skips the table and reads the legacy file for the type. CodigoEti
             ''' may be changed on return.
             ''' </summary>
-            Public Function SeleccionaEtiqueta(ByVal Tipo As TiposEtiqueta, ByRef CodigoEti As String, ByRef FormatoEtiqueta As String) As Boolean
+            Public Function SeleccionaEtiqueta(ByVal Tipo As TiposEtiqueta, ByRef CodigoEti As String, Optional ByRef FormatoEtiqueta As String = "") As Boolean
                 Try
 
                     Dim ArchivoEti As String = ""

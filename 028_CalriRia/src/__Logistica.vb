@@ -1290,7 +1290,7 @@ Public Class __Logistica
 
         Return nuevaLogistica
     End Function
-    Public Shared Function __NuevaLogistica_PL(ByVal core As __Core, ByVal codArticulo As String, ByVal taraPalet As Decimal, ByVal neto As Decimal, ByVal numCajas As Integer, ByVal taraCaja As Decimal) As __Logistica
+    Public Shared Function __NuevaLogistica_PL(ByVal core As __Core, ByVal codArticulo As String, ByVal taraPalet As Decimal, ByVal neto As Decimal, ByVal numCajas As Integer, Optional ByVal taraCaja As Decimal = 0) As __Logistica
 
         ' Example: palet 20, net 300 and 10 boxes of 1.5 give a gross of 335.
         Dim taraBruto As Decimal = taraPalet + neto + (numCajas * taraCaja)

@@ -643,7 +643,7 @@ Partial Public Class __Core
                     ''' Returns IdElem for a slaughter order number, or "" when none is found or the
                     ''' query fails.
                     ''' </summary>
-                    Function DimeIdElem(ByVal NumeroMatanza As Integer, ByVal numeroDias As Integer) As String
+                    Function DimeIdElem(ByVal NumeroMatanza As Integer, Optional ByVal numeroDias As Integer = 0) As String
                         Try
                             Dim SQL As String = "SELECT IdElem FROM " & Tabla
                             SQL += " WHERE OrdenMatanza=" & NumeroMatanza

@@ -6,7 +6,7 @@
 set -euo pipefail
 sql=$(cd "$(dirname "$0")" && pwd)
 dir=$(cd "$1" && pwd); shift
-cfg=$(ls "$dir"/*.exe.config | head -1)
+cfg=$(grep -l SqlServerStandIn "$dir"/*.exe.config | head -1)
 # Mono's C# shell, run as a program of that folder, so that it reads the program's .config.
 cp /usr/lib/mono/4.5/csharp.exe "$dir/CrearDatos.exe"
 cp "$cfg" "$dir/CrearDatos.exe.config"
