@@ -75,7 +75,7 @@ Public Class TrabajosTests
         Assert.True(__Vinculos.ComprobarEstructura(db))
         Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "t_vinculos_" & Guid.NewGuid.ToString("N"))
         IO.Directory.CreateDirectory(carpeta)
-        Dim doc = IO.Path.Combine(carpeta, "albaran.pdf")
+        Dim doc = IO.Path.Combine(carpeta, "albaran.txt")
         IO.File.WriteAllText(doc, "x")
         Dim b As New Button
         Dim v As New __Vinculos(db, b, "M_Articulos", "A1", True, True, "UT_Vinculos", IO.Path.Combine(carpeta, "docs"))
@@ -84,15 +84,15 @@ Public Class TrabajosTests
         Assert.True(id1 > 0 AndAlso id2 > id1)
         ' The file is copied into the documents folder of its type, named by the record number.
         Dim ruta = v.Datarow(id1)("Ruta").ToString
-        Assert.EndsWith("A1-001.pdf", ruta.Replace("\", "/"))
+        Assert.EndsWith("A1-001.txt", ruta.Replace("\", "/"))
         Assert.True(IO.File.Exists(ruta.Replace("\", "/")))
         Assert.Equal(2, v.NumeroDocumentosVinculados())
         Assert.True(v.CargarMenu("A1"))
-        Assert.Contains(b.ContextMenuStrip.Items.Cast(Of ToolStripItem), Function(i) i.Text = "Archivo albaran.pdf (" & Format(#1/1/2030#, "d") & ")")
+        Assert.Contains(b.ContextMenuStrip.Items.Cast(Of ToolStripItem), Function(i) i.Text = "Archivo albaran.txt (" & Format(#1/1/2030#, "d") & ")")
 
         Dim f As New XF_Vinculo(v, -1)
         Mostrar(f)
-        Assert.Equal("albaran.pdf", Ctl(f, "TNombre").Text)
+        Assert.Equal("albaran.txt", Ctl(f, "TNombre").Text)
         Assert.True(f.MostrarVinculo(True, "S"))
         Assert.Equal("2/2", Ctl(f, "LOrden").Text)
         Assert.Equal(carpeta, Ctl(f, "TRuta").Text)
