@@ -8,10 +8,10 @@ Partial Public Class __Maestro
 
     Private _frmMaestro As FMaestro
 
-    ''' <summary>Opens the list screen of the master and returns it.</summary>
+    ''' <summary>Opens the list screen of the master and returns it; modally when it has no parent.</summary>
     Public Overridable Function WinPantallaMaestro(Optional FormPadre As Form = Nothing, Optional Filtro As String = "") As Form
         Dim f As FMaestro = WinForm_Maestro(FormPadre, Filtro, False)
-        f.Mostrar()
+        If FormPadre Is Nothing AndAlso Not f.Visible Then f.ShowDialog() Else f.Mostrar()
         Return f
     End Function
 

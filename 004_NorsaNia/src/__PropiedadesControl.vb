@@ -43,14 +43,15 @@ Public Class __PropiedadesControl
 
     ''' <summary>
     ''' Gives the controls of a form the values kept for it (the user's over the profile's over
-    ''' everyone's). A control or property that does not exist is skipped. Returns how many were set.
+    ''' everyone's). A control or property that does not exist is skipped. Then shows the form, as
+    ''' the parent's MDI child or modally when there is no parent. Returns how many were set.
     ''' </summary>
     Public Function IniciarFormulario(f As Form, Optional ventanaPadre As Form = Nothing) As Integer
         If f Is Nothing Then Return 0
         Dim dt As DataTable = __Consulta.Tabla(Database, "SELECT Control,Propiedad,Valor,Usuario,Perfil FROM " & Tabla & " WHERE Formulario=@p0 AND COALESCE(Usuario,'') IN ('',@p1) AND COALESCE(Perfil,'') IN ('',@p2)" &
                                                          If(CampoFechaAnulacion <> "", " AND " & CampoFechaAnulacion & " IS NULL", "") &
                                                          " ORDER BY CASE WHEN COALESCE(Usuario,'')<>'' THEN 2 WHEN COALESCE(Perfil,'')<>'' THEN 1 ELSE 0 END", f.Name, _usuario, _perfil)
-        If dt Is Nothing Then Return 0
+        If dt Is Nothing Then dt = New DataTable
         Dim n As Integer = 0
         For Each r As DataRow In dt.Rows
             Dim nombre As String = SL.__DB.__A_Texto(r("Control"))
@@ -65,6 +66,12 @@ Public Class __PropiedadesControl
                 Trace.WriteLine("PropiedadesControl " & f.Name & "." & nombre & ": " & ex.Message)
             End Try
         Next
+        If ventanaPadre Is Nothing Then
+            f.ShowDialog()
+        Else
+            If ventanaPadre.IsMdiContainer Then f.MdiParent = ventanaPadre
+            f.Show()
+        End If
         Return n
     End Function
 

@@ -30,7 +30,7 @@ Public Class __Aplicaciones
                __Maestro.Crear_DD("S_Aplicaciones", "APP", "IdAplicacion", "Aplicacion", "Nombre",
                                   "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica",
                                   "UsuarioAnulacion", "FechaAnulacion", "Observacion", False, 20),
-               "Aplicaciones")
+               "Aplicaciones", 0, __Conexion.BasesDeDatos.Superior)
     '----------------------------------------------------
     _Auth = auth_
 
