@@ -661,5 +661,192 @@ Partial Public Class FrmOperaciones
     Private Sub BPedCLista_Click(sender As Object, e As EventArgs) Handles BPedCLista.Click
         StrT.Doc.AlbC.PantallaLista(Nothing, "P", "")
     End Sub
+#Region "BOTONES SIN EVENTO"
+    Private Sub BMatVPartidas_Click(sender As Object, e As EventArgs) Handles BMatVPartidas.Click
+        Try
+            StrT.Doc.MatV.Partidas.PantallaLista(Me.MdiParent)
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BSacInfoGanaderos_Click(sender As Object, e As EventArgs) Handles BSacInfoGanaderos.Click
+        Try
+            StrT.Doc.MatV.PantallaInfoGanaderos()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BDespojosPZ_Click(sender As Object, e As EventArgs) Handles BDespojosPZ.Click
+        Try
+            StrT.Datos.Produccion.PantallaPiezas("", "", "")
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BDespojosPT_Click(sender As Object, e As EventArgs) Handles BDespojosPT.Click
+        Try
+            StrT.Operaciones.Produccion.Iniciar(Operaciones.Produccion.TiposPesaje.Generica, "", "", "", "", "", Nothing, "", "", False, "")
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BRecExpedicionDeOtraDelegacion_Click(sender As Object, e As EventArgs) Handles BRecExpedicionDeOtraDelegacion.Click
+        Try
+            StrT.Doc.AlbC.ImportarExpedicionDeOtraConexion()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BDespieceAgruparEnCajas_Click(sender As Object, e As EventArgs) Handles BDespieceAgruparEnCajas.Click
+        Try
+            StrT.Operaciones.AgruparEnCajas()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BDespieceAsignarPeso_Click(sender As Object, e As EventArgs) Handles BDespieceAsignarPeso.Click
+        Try
+            StrT.Operaciones.PantallaAsignarPeso()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BDespiecePlanificacion_Click(sender As Object, e As EventArgs) Handles BDespiecePlanificacion.Click
+        Try
+            ' The button's text names what it opens (see the Load): production parts or orders.
+            If _core.Empresa.UsarPartesProduccion Then
+                StrT.Doc.Partes.MostrarPantallaLista(Nothing, "D")
+            Else
+                AbrirProduccion(StrProduccion.FormProduccion.AccionesInicio.Produccion)
+            End If
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Function AbrirProduccion(accion As StrProduccion.FormProduccion.AccionesInicio) As Boolean
+        Try
+            Dim NuevoP As New StrProduccion.FormProduccion(_ST.StrProduccion, accion)
+            NuevoP.ShowDialog()
+            Return True
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+            Return False
+        End Try
+    End Function
+
+    Private Sub BCYE_PantallaGeneral_Click(sender As Object, e As EventArgs) Handles BCYE_PantallaGeneral.Click
+        AbrirProduccion(StrProduccion.FormProduccion.AccionesInicio.Ninguna)
+    End Sub
+
+    Private Sub BCYE_PlanPT_Click(sender As Object, e As EventArgs) Handles BCYE_PlanPT.Click
+        AbrirProduccion(StrProduccion.FormProduccion.AccionesInicio.Produccion)
+    End Sub
+
+    Private Sub BCYE_PZ_Click(sender As Object, e As EventArgs) Handles BCYE_PZ.Click
+        AbrirProduccion(StrProduccion.FormProduccion.AccionesInicio.EtiquetadoCarroViandaPieza)
+    End Sub
+
+    Private Sub BCYE_Encajado_Click(sender As Object, e As EventArgs) Handles BCYE_Encajado.Click
+        AbrirProduccion(StrProduccion.FormProduccion.AccionesInicio.EncajadoCarroVianda)
+    End Sub
+
+    Private Sub BCYE_Enfardado_Click(sender As Object, e As EventArgs) Handles BCYE_Enfardado.Click
+        AbrirProduccion(StrProduccion.FormProduccion.AccionesInicio.EnfardadoFiambres)
+    End Sub
+
+    Private Sub BCYE_PaletizadoAutomatico_Click(sender As Object, e As EventArgs) Handles BCYE_PaletizadoAutomatico.Click
+        Try
+            _ST.StrProduccion.WinPantallaPaletizadoAutomatico()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BCYE_PT_Click(sender As Object, e As EventArgs) Handles BCYE_PT.Click
+        Try
+            _ST.StrProduccion.WinPantallaPesajePalets()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BSgaPuntosDecision_Click(sender As Object, e As EventArgs) Handles BSgaPuntosDecision.Click
+        Try
+            _ST.StrProduccion.IniciarPuntosDeDecision()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BExpComprobarCodigos_Click(sender As Object, e As EventArgs) Handles BExpComprobarCodigos.Click
+        Try
+            Dim Opl As New CalriRia.FrmOpLectorExpComprArticulos(_core)
+            Opl.ShowDialog()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BExpedicionCanales_Click(sender As Object, e As EventArgs) Handles BExpedicionCanales.Click
+        Try
+            _core.Empresa.Docs.AlbV.WinPantallaExpedicionCanales("")
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BExpedicionPorId_Click(sender As Object, e As EventArgs) Handles BExpedicionPorId.Click
+        Try
+            _core.Empresa.Docs.AlbV.WinPantallaExpedicionPorId()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BExpedicionPesaje_Click(sender As Object, e As EventArgs) Handles BExpedicionPesaje.Click
+        Try
+            StrT.Datos.Produccion.ExpedicionPesaje("", False, "", "")
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BExpMedianteEtiPedido_Click(sender As Object, e As EventArgs) Handles BExpMedianteEtiPedido.Click
+        Try
+            StrT.Doc.AlbV.Expediciones.MedianteEtiquetasDePedido(Nothing)
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub BTab_Click(sender As Object, e As EventArgs) Handles BTab.Click
+        XtraTabC.Focus()
+        MandarTab()
+    End Sub
+
+    ''' <summary>
+    ''' The operators chosen share the productivity records (see __Productividad.Registrar);
+    ''' choosing none goes back to the logged-in user.
+    ''' </summary>
+    Private Sub BGrupoOperarios_Click(sender As Object, e As EventArgs) Handles BGrupoOperarios.Click
+        Try
+            Dim sel As String = _core.Empresa.Personal.WinPantallaSeleccionarOperario(Nothing, True)
+            Dim ops As String() = sel.Split(","c).Select(Function(x) x.Trim).Where(Function(x) x <> "").ToArray
+            _core.Empresa.Produccion.Productividad.Operarios = ops
+            _core.Empresa.Produccion.Productividad.OperariosPerfiles = ops.Select(Function(x) "").ToArray
+            ColocaGrupoOperarios()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+#End Region
 End Class
 End Namespace
