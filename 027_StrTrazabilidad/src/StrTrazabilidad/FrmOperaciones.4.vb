@@ -848,5 +848,37 @@ Partial Public Class FrmOperaciones
         End Try
     End Sub
 #End Region
+#Region "OPCIONES DE VISUALIZACION"
+    Private Sub ChSac_CheckedChanged(sender As Object, e As EventArgs) Handles ChSacVacuno.CheckedChanged, ChSacVacunoClasificacion.CheckedChanged, ChSacVacunoCrotales.CheckedChanged, ChSacVacunoDespojos.CheckedChanged, ChSacPorcino.CheckedChanged
+        MostrarDatosSac()
+    End Sub
+
+    ''' <summary>
+    ''' Each check of the cutting options shows or hides its own panel or button in the cutting tab.
+    ''' </summary>
+    Private Sub ChDes_CheckedChanged(sender As Object, e As EventArgs) Handles ChDesProcesosPrevios.CheckedChanged, ChDesMP.CheckedChanged, ChDesPZ.CheckedChanged, ChDesPT.CheckedChanged, ChDesMP_Parcial.CheckedChanged, ChDesMP_Completo.CheckedChanged, ChDesMP_Palets.CheckedChanged, ChDesMpAsignarOperario.CheckedChanged, ChDesPT_PaletMonolote.CheckedChanged, ChDesPT_PaletMultilote.CheckedChanged, ChFoss.CheckedChanged, ChDesClasificador.CheckedChanged
+        Dim ch As DevExpress.XtraEditors.CheckEdit = CType(sender, DevExpress.XtraEditors.CheckEdit)
+        Dim destino As Control = Nothing
+        Select Case ch.Name
+            Case "ChDesProcesosPrevios" : destino = PanelDespiecePocesosPrevios
+            Case "ChDesMP" : destino = PanelDespieceMP
+            Case "ChDesPZ" : destino = PanelDespiecePZ
+            Case "ChDesPT" : destino = PanelDespiecePT
+            Case "ChDesMP_Parcial" : destino = BMP_Parcial
+            Case "ChDesMP_Completo" : destino = BMP_Completo
+            Case "ChDesMP_Palets" : destino = BMP_Palets
+            Case "ChDesMpAsignarOperario" : destino = BDesMpAsignarOperario
+            Case "ChDesPT_PaletMonolote" : destino = BPT_PaletMonolote
+            Case "ChDesPT_PaletMultilote" : destino = BPT_PaletMultilote
+            Case "ChFoss" : destino = BFoss
+            Case "ChDesClasificador" : destino = BDesClasificador
+        End Select
+        If destino IsNot Nothing Then destino.Visible = ch.Checked
+    End Sub
+
+    Private Sub TDesNombre_EditValueChanged(sender As Object, e As EventArgs) Handles TDesNombre.EditValueChanged
+        If TDesNombre.Text <> "" Then XtraTabPageDespiece.Text = TDesNombre.Text
+    End Sub
+#End Region
 End Class
 End Namespace
