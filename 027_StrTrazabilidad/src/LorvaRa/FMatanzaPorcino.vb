@@ -37,7 +37,7 @@ Partial Public Class FMatanzaPorcino
     ''' Assigns per-kilo and per-head prices to every row of the current supplier's batch, then can
     ''' mark the batch as a service slaughter and issue an MQ delivery note with VAT.
     ''' </summary>
-    Private Sub BPrecio_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BPrecio_Click(sender As System.Object, e As System.EventArgs) Handles BPrecio.Click
         Dim _PrecioPorKg As Double
         Dim _PrecioPorUd As Double
 
@@ -241,11 +241,11 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub BFechaTransfIni_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BFechaTransfIni_Click(sender As System.Object, e As System.EventArgs) Handles BFechaTransfIni.Click
         SW.Util.MostrarCalendario(TFechaTransfIni, "")
     End Sub
 
-    Private Sub BFechaTransfFin_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BFechaTransfFin_Click(sender As System.Object, e As System.EventArgs) Handles BFechaTransfFin.Click
         SW.Util.MostrarCalendario(TFechaTransfFin, "")
     End Sub
 
@@ -257,7 +257,7 @@ Partial Public Class FMatanzaPorcino
     ''' Opens an editable grid of the article-change types used for overweight or underweight
     ''' carcasses.
     ''' </summary>
-    Private Sub MeEvdebexCambioPeso_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeEvdebexCambioPeso_Click(sender As System.Object, e As System.EventArgs) Handles MeEvdebexCambioPeso.Click
 
         Dim _sql As String
         Dim _FGrd As FGrDatos
@@ -277,7 +277,7 @@ Partial Public Class FMatanzaPorcino
 
 #End Region
 
-    Private Sub BIncidencias_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub BIncidencias_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles BIncidencias.MouseDown
         Try
             ' The menu opens at the mouse position relative to the button.
             SW.Form.Control.__Menu.__PopUp(BIncidencias, MeIncidencias, e.X, e.Y)
@@ -287,7 +287,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub BImprimirMenu_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub BImprimirMenu_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles BImprimirMenu.MouseDown
         Try
             SW.Form.Control.__Menu.__PopUp(BImprimirMenu, MeImprimir, e.X, e.Y)
 
@@ -296,7 +296,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeSelTabla_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeSelTabla_Click(sender As System.Object, e As System.EventArgs) Handles MeSelTabla.Click
         Dim _TipoPartidas As String
 
         Try
@@ -313,7 +313,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeSeleccionCambiar_0_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeSeleccionCambiar_0_Click(sender As System.Object, e As System.EventArgs) Handles MeSeleccionCambiar_0.Click
         Dim _CodTercero As String
         Dim _cont As Integer
 
@@ -369,7 +369,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Function
 
-    Private Sub MeSeleccionCambiar_1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeSeleccionCambiar_1_Click(sender As System.Object, e As System.EventArgs) Handles MeSeleccionCambiar_1.Click
         Dim _CodArticulo As String
 
         Try
@@ -394,7 +394,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeSeleccionCambiar_2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeSeleccionCambiar_2_Click(sender As System.Object, e As System.EventArgs) Handles MeSeleccionCambiar_2.Click
         Dim _Fecha As String
 
         Try
@@ -421,7 +421,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeSeleccionCambiar_3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeSeleccionCambiar_3_Click(sender As System.Object, e As System.EventArgs) Handles MeSeleccionCambiar_3.Click
         Dim _Partida As String
 
         Try
@@ -453,7 +453,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeSeleccionCambiar_4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeSeleccionCambiar_4_Click(sender As System.Object, e As System.EventArgs) Handles MeSeleccionCambiar_4.Click
         Dim _Tara As String
 
         Try
@@ -476,7 +476,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeRangosEvdebex_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeRangosEvdebex_Click(sender As System.Object, e As System.EventArgs) Handles MeRangosEvdebex.Click
         Dim _sql As String
         Dim _FGrd As FGrDatos
 
@@ -495,7 +495,7 @@ Partial Public Class FMatanzaPorcino
     End Sub
 #End Region
 
-    Private Sub MeMoverTabla_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeMoverTabla_Click(sender As System.Object, e As System.EventArgs) Handles MeMoverTabla.Click
         Dim _CodPartida As String
         Dim _Row As DataRow
 
@@ -514,7 +514,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub BBorrar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BBorrar_Click(sender As System.Object, e As System.EventArgs) Handles BBorrar.Click
         Dim _Row As DataRow
         Dim _CodPartida As String
 
@@ -546,7 +546,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeDatosTercero_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MeDatosTercero_Click(sender As System.Object, e As System.EventArgs) Handles MeDatosTercero.Click
         Dim _Row As DataRow
         Dim _CodPartida As String
         Dim _Sql As String

@@ -11,7 +11,7 @@ Partial Class FAlbCLista
     Inherits System.Windows.Forms.Form
 
 #Region "Form"
-    Private Sub FAlbCLista_Activated(sender As Object, e As EventArgs)
+    Private Sub FAlbCLista_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
             If _FormActivado = False Then
                 _FormActivado = True
@@ -22,7 +22,7 @@ Partial Class FAlbCLista
         End Try
     End Sub
 
-    Private Sub FAlbCLista_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub FAlbCLista_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             _StrGridLineas.VaciarLista()
             _StrGrid.VaciarLista()
@@ -31,7 +31,7 @@ Partial Class FAlbCLista
         End Try
     End Sub
 
-    Private Sub FAlbCLista_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub FAlbCLista_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F5
@@ -42,7 +42,7 @@ Partial Class FAlbCLista
         End Try
     End Sub
 
-    Private Sub FAlbCLista_Load(sender As Object, e As EventArgs)
+    Private Sub FAlbCLista_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             '===FORMATO DE LOS CONTROLES
             SW.Form.Control.Text.EventoUsarFlechaParaFecha(TFecha_0)

@@ -137,12 +137,12 @@ Partial Public Class FAlbVLista
         _St.Core.Empresa.EDI.RecAdvCan.WinPantallaMaestro(Me.ParentForm, "")
     End Sub
 
-    Private Sub CasacionAlbaranesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CasacionAlbaranesMenuItem_Click(sender As Object, e As EventArgs) Handles CasacionAlbaranesMenuItem.Click
         Doc.AlbV.MostrarCasacion(Me.ParentForm)
     End Sub
 
 
-    Private Sub ReasignarPuntoVerdeMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ReasignarPuntoVerdeMenuItem_Click(sender As Object, e As EventArgs) Handles ReasignarPuntoVerdeMenuItem.Click
         Try
             Dim tdatos As Data.DataTable
             tdatos = _StrGrid.Seleccion()
@@ -171,10 +171,10 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
-    Private Sub PictTrazaDocs_Click(sender As Object, e As EventArgs)
+    Private Sub PictTrazaDocs_Click(sender As Object, e As EventArgs) Handles PictTrazaDocs.Click
     End Sub
 
-    Private Sub ActualVerFacturaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ActualVerFacturaMenuItem_Click(sender As Object, e As EventArgs) Handles ActualVerFacturaMenuItem.Click
         Try
             Dim CodPedido As String
             CodPedido = DimeCodPedidoActual(True)
@@ -218,7 +218,7 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub SplitCCab_SplitGroupPanelCollapsed(sender As Object, e As DevExpress.XtraEditors.SplitGroupPanelCollapsedEventArgs)
+    Private Sub SplitCCab_SplitGroupPanelCollapsed(sender As Object, e As DevExpress.XtraEditors.SplitGroupPanelCollapsedEventArgs) Handles SplitCCab.SplitGroupPanelCollapsed
         Try
             _St.Core.Empresa.Docs.RefrescarVinculos(SplitCCab, _StrGrid, _St.Core.Empresa.Docs.AlbV)
         Catch ex As Exception
@@ -352,11 +352,11 @@ Partial Public Class FAlbVLista
 
     End Function
 
-    Private Sub ReasignarUnidadesDesdeExcelMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ReasignarUnidadesDesdeExcelMenuItem_Click(sender As Object, e As EventArgs) Handles ReasignarUnidadesDesdeExcelMenuItem.Click
         ReasignarUnidadesDesdeExcel()
     End Sub
 
-    Private Sub ActualGenerarExcelMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ActualGenerarExcelMenuItem_Click(sender As Object, e As EventArgs) Handles ActualGenerarExcelMenuItem.Click
         Try
             Dim CodPedido As String
             CodPedido = DimeCodPedidoActual(True)
@@ -376,7 +376,7 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
-    Private Sub GenerarHTMLToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GenerarHTMLToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarHTMLToolStripMenuItem.Click
         Try
             Dim CodPedido As String
             CodPedido = DimeCodPedidoActual(True)
@@ -394,23 +394,23 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
-    Private Sub BCierrePrevIni_Click(sender As Object, e As EventArgs)
+    Private Sub BCierrePrevIni_Click(sender As Object, e As EventArgs) Handles BCierrePrevIni.Click
         Util.MostrarCalendario(TCierrePrevIni, "")
     End Sub
 
-    Private Sub BCierrePrevFin_Click(sender As Object, e As EventArgs)
+    Private Sub BCierrePrevFin_Click(sender As Object, e As EventArgs) Handles BCierrePrevFin.Click
         Util.MostrarCalendario(TCierrePrevFin, "")
     End Sub
 
-    Private Sub BPreparacionPrevIni_Click(sender As Object, e As EventArgs)
+    Private Sub BPreparacionPrevIni_Click(sender As Object, e As EventArgs) Handles BPreparacionPrevIni.Click
         Util.MostrarCalendario(TPreparacionPrevIni, "")
     End Sub
 
-    Private Sub BPreparacionPrevFin_Click(sender As Object, e As EventArgs)
+    Private Sub BPreparacionPrevFin_Click(sender As Object, e As EventArgs) Handles BPreparacionPrevFin.Click
         Util.MostrarCalendario(TPreparacionPrevFin, "")
     End Sub
 
-    Private Sub FechaDePreparacionPrevistaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub FechaDePreparacionPrevistaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FechaDePreparacionPrevistaToolStripMenuItem.Click
         Try
             Dim NuevaFecha As String = ""
             If Util.StrInputBox("Fecha de fabricación prevista", NuevaFecha, False, True, "", False, False, False, False) Then
@@ -424,7 +424,7 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
-    Private Sub FechaDeCierrePrevistaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub FechaDeCierrePrevistaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FechaDeCierrePrevistaToolStripMenuItem.Click
         Try
             Dim NuevaFecha As String = ""
             If Util.StrInputBox("Fecha de cierre prevista", NuevaFecha, False, True, "", False, False, False, False) Then

@@ -115,7 +115,7 @@ Partial Public Class FAlbVLista
         ListaPorClientesKg(3)
     End Sub
 
-    Private Sub CliKgVentaMediaMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CliKgVentaMediaMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CliKgVentaMediaMenuItem.Click
         ListaPorClientesKg(4)
     End Sub
 
@@ -269,7 +269,7 @@ Partial Public Class FAlbVLista
 
     End Function
 
-    Private Sub CoFacturados_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CoFacturados_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CoFacturados.SelectedIndexChanged
 
         ' Visibility is updated before the list is refilled.
         OcultarControles()
@@ -277,7 +277,7 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub BTipFac_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BTipFac_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTipFac.Click
         StrT.Datos.TiposFacturacion.Seleccionar(TTipFac, True)
     End Sub
 
@@ -364,7 +364,7 @@ Partial Public Class FAlbVLista
 
     End Function
 
-    Private Sub AsignarRUTAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AsignarRUTAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsignarRUTAToolStripMenuItem.Click
 
         Try
 
@@ -423,7 +423,7 @@ Partial Public Class FAlbVLista
 
     End Function
 
-    Private Sub AsignarAGENTEToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AsignarAGENTEToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsignarAGENTEToolStripMenuItem.Click
 
         Try
 
@@ -443,7 +443,7 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub AsignarEXPEDIENTEToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AsignarEXPEDIENTEToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsignarEXPEDIENTEToolStripMenuItem.Click
 
         Try
 
@@ -486,7 +486,7 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub AsignarREPARTIDORToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AsignarREPARTIDORToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsignarREPARTIDORToolStripMenuItem.Click
 
         Try
 
@@ -506,7 +506,7 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub SelAsignarVehiculo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelAsignarVehiculo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelAsignarVehiculo.Click
 
         Try
 
@@ -529,7 +529,7 @@ Partial Public Class FAlbVLista
 
 #Region " EDITAR DOCUMENTO ACTUAL "
 
-    Private Sub EditarMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditarMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditarMenuItem.Click
         EditarActual()
     End Sub
 
@@ -554,7 +554,7 @@ Partial Public Class FAlbVLista
 
     End Function
 
-    Private Sub ActualAnularMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActualAnularMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualAnularMenuItem.Click
 
         Try
 
@@ -575,7 +575,7 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub ActualBorrarMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActualBorrarMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualBorrarMenuItem.Click
 
         Try
 
@@ -725,7 +725,7 @@ Partial Public Class FAlbVLista
 
 #Region "Imprimir"
 
-    Private Sub ImprimirConfirmacionPedidoMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImprimirConfirmacionPedidoMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImprimirConfirmacionPedidoMenuItem.Click
 
         Try
 
@@ -740,13 +740,13 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub ConfiguracionDeImpresoraMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConfiguracionDeImpresoraMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfiguracionDeImpresoraMenuItem.Click
         Dim ConfiguracionPredeterminada As System.Drawing.Printing.PrinterSettings = Nothing 'Permite reutilizar la configuracion establecida anteriormente, si se desea
 
         SW.Impresora.Mostrar(ConfiguracionPredeterminada)
     End Sub
 
-    Private Sub ImprimirPEDIDOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImprimirPEDIDOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImprimirPEDIDOToolStripMenuItem.Click
 
         Try
 
@@ -778,7 +778,7 @@ Partial Public Class FAlbVLista
 
 #End Region
 
-    Private Sub SelGenerarPrevisionPaletsMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelGenerarPrevisionPaletsMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelGenerarPrevisionPaletsMenuItem.Click
 
         Try
 
@@ -817,7 +817,7 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub ActualExportarArchivoMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActualExportarArchivoMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualExportarArchivoMenu.Click
 
         Try
 
@@ -833,11 +833,11 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub NuevoPedidoMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NuevoPedidoMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoPedidoMenuItem1.Click
         StrT.Doc.Pedidos.PantallaNuevo(False, MdiParent, "", "")
     End Sub
 
-    Private Sub NuevoAlbaranMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NuevoAlbaranMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoAlbaranMenuItem1.Click
         StrT.Doc.AlbV.PantallaNuevo(MdiParent, "", "", "")
     End Sub
 End Class

@@ -14,7 +14,7 @@ Partial Public Class FAlbVLista
     Public WithEvents CoPreparados As ComboBox
     Public WithEvents TTerceroInterno As TextBox
 
-    Private Sub TSB_Nuevo_ButtonClick(sender As Object, e As EventArgs)
+    Private Sub TSB_Nuevo_ButtonClick(sender As Object, e As EventArgs) Handles TSB_Nuevo.ButtonClick
         Try
             ' Index 1 creates a delivery note directly. Every other index, including -1 when
             ' nothing is chosen, creates an order.
@@ -30,7 +30,7 @@ Partial Public Class FAlbVLista
     End Sub
 
 #Region "Imprimir"
-    Private Sub TSB_Imprimir_DropDownClosed(sender As Object, e As EventArgs)
+    Private Sub TSB_Imprimir_DropDownClosed(sender As Object, e As EventArgs) Handles TSB_Imprimir.DropDownClosed
         Try
             ' Adding a ToolStripItem to another collection takes it out of its current owner, so
             ' each Add shrinks the source list. That is why the loop runs backwards. Going
@@ -48,7 +48,7 @@ Partial Public Class FAlbVLista
     ''' dropdown is open. DropDownClosed gives them back. Each move reverses their order, so two
     ''' moves restore it, and while open they show last-to-first.
     ''' </summary>
-    Private Sub TSB_Imprimir_DropDownOpening(sender As Object, e As EventArgs)
+    Private Sub TSB_Imprimir_DropDownOpening(sender As Object, e As EventArgs) Handles TSB_Imprimir.DropDownOpening
         Try
             For i As Integer = ActualImprimirMenuItem.DropDownItems.Count - 1 To 0 Step -1
                 Dim MenuItem As ToolStripItem = ActualImprimirMenuItem.DropDownItems(i)
@@ -61,20 +61,20 @@ Partial Public Class FAlbVLista
 #End Region
 
 #Region "Asignaciones de campos"
-    Private Sub AsignarTRANSPORTISTAToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AsignarTRANSPORTISTAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AsignarTRANSPORTISTAToolStripMenuItem.Click
         ' Rows are matched by COD_PEDIDO. The length limit appears only in the prompt text.
         Datos.CambiarSeleccion(Seleccion(), _ST.Core.Empresa.Docs.TablaAlbVCab, "TRANSPORTISTA", "Transportista (max. 12 caracteres)", True, "", "", "COD_PEDIDO", LInfo)
     End Sub
 
-    Private Sub AsignarREFERENCIADelTRANSPORTISTAToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AsignarREFERENCIADelTRANSPORTISTAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AsignarREFERENCIADelTRANSPORTISTAToolStripMenuItem.Click
         Datos.CambiarSeleccion(Seleccion(), _ST.Core.Empresa.Docs.TablaAlbVCab, "REF_TTE", "Referencia del transportista (max. 22 caracteres)", True, "", "", "COD_PEDIDO", LInfo)
     End Sub
 
-    Private Sub AsignarCOSTEDETRANSPORTEToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AsignarCOSTEDETRANSPORTEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AsignarCOSTEDETRANSPORTEToolStripMenuItem.Click
         Datos.CambiarSeleccion(Seleccion(), _ST.Core.Empresa.Docs.TablaAlbVCab, "COSTE_TTE_EUR", "Coste de transportista", True, "", "", "COD_PEDIDO", LInfo)
     End Sub
 
-    Private Sub AsignarOtroCampoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AsignarOtroCampoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AsignarOtroCampoToolStripMenuItem.Click
         Try
             ' Without the AlbV_Editar permission nothing happens and no message is shown.
             If _ST.Core.Permisos.TienePermisos("AlbV_Editar", False) Then
@@ -97,7 +97,7 @@ Partial Public Class FAlbVLista
 
 #End Region
 
-    Private Sub SeleccionImprimirPedidosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SeleccionImprimirPedidosMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionImprimirPedidosMenuItem.Click
         Try
             Dim cfg As New PrinterSettings
             ' A single printer choice applies to every selected order. The count includes only
@@ -270,7 +270,7 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
-    Private Sub ImprimirALBARANToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImprimirALBARANToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirALBARANToolStripMenuItem.Click
         Try
             Dim CoAlbaran As String = Datos.Grid.Actual(_StrGrid, Nothing)
             If CoAlbaran <> "" Then
@@ -387,7 +387,7 @@ Partial Public Class FAlbVLista
 #End Region
 
 #Region "Preparar --> Conformar"
-    Private Sub TS_Preparar_Click(sender As Object, e As EventArgs)
+    Private Sub TS_Preparar_Click(sender As Object, e As EventArgs) Handles TS_Preparar.Click
         Try
             Dim Pedido As String = DimeCodPedidoActual(True)
             If Pedido <> "" Then
@@ -399,7 +399,7 @@ Partial Public Class FAlbVLista
     End Sub
 #End Region
 
-    Private Sub BTerceroInterno_Click(sender As Object, e As EventArgs)
+    Private Sub BTerceroInterno_Click(sender As Object, e As EventArgs) Handles BTerceroInterno.Click
         _ST.Core.Empresa.Terceros.SeleccionarTercerosInternos(TTerceroInterno, True)
     End Sub
 

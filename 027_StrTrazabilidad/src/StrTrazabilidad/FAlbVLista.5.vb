@@ -103,7 +103,7 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
-    Private Sub CoMarcados_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CoMarcados_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoMarcados.SelectedIndexChanged
         Try
             ' The marked-type combo is shown or hidden only when AlbVUsarTiposCheck is on.
             ' Otherwise its visibility is left as it is.
@@ -121,7 +121,7 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
-    Private Sub TTipo_Leave(sender As Object, e As EventArgs)
+    Private Sub TTipo_Leave(sender As Object, e As EventArgs) Handles TTipo.Leave
         Try
             LTipo.Text = _ST.Core.Empresa.TiposTercero.DimeNombre(TTipo.Text)
         Catch ex As Exception

@@ -408,7 +408,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub TSB_PreciosPrimera_Click(sender As Object, e As EventArgs)
+    Private Sub TSB_PreciosPrimera_Click(sender As Object, e As EventArgs) Handles TSB_PreciosPrimera.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' Same relaunch rule, with the PRECIOS_PRIMERA target.
             Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:PRECIOS_PRIMERA")

@@ -117,7 +117,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub TSM_CapturarPantalla_Click(sender As Object, e As EventArgs)
+    Private Sub TSM_CapturarPantalla_Click(sender As Object, e As EventArgs) Handles TSM_CapturarPantalla.Click
         Try
             ' Refresh repaints the window first so the capture does not pick up half-drawn
             ' controls. "%{PRTSC}" sends Alt+Print Screen, which copies the active window to the

@@ -18,7 +18,7 @@ Partial Public Class FMatVClasificacion
     ''' save button, with sender and e passed as Nothing. F11 closes the form. Any exception raised
     ''' here is silently dropped.
     ''' </summary>
-    Private Sub FMatVClasificacion_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub FMatVClasificacion_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F1
@@ -54,7 +54,7 @@ Partial Public Class FMatVClasificacion
     ''' Order matters: the panels are hidden before the scale is loaded, and the timer is started
     ''' both before and after the scale and label setup.
     ''' </summary>
-    Private Sub FMatVClasificacion_Load(sender As Object, e As System.EventArgs)
+    Private Sub FMatVClasificacion_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Try
             LRito.Text = ""
 

@@ -11,7 +11,7 @@ Partial Public Class FMatVPartidaLinea
     ''' <summary>
     ''' F3 saves the same way as the save button. Any exception is discarded.
     ''' </summary>
-    Private Sub FMatVPartidaLinea_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub FMatVPartidaLinea_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F3
@@ -31,7 +31,7 @@ Partial Public Class FMatVPartidaLinea
             Return Nothing
         End Try
     End Function
-    Private Sub FMatVPartidaLinea_Load(sender As Object, e As EventArgs)
+    Private Sub FMatVPartidaLinea_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             LUsuarioIntervencion.Text = "" : LUsuarioLiberacion.Text = ""
             ' The captions of the ten document checks come from the MatVCheck1..MatVCheck10

@@ -9,7 +9,7 @@ Partial Public Class FMatVPartidas
 
 #Region "ALGUN DIA IMPORATAREMOS GALRORIA"
 
-    Private Sub GalroriaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GalroriaMenuItem_Click(sender As Object, e As EventArgs) Handles GalroriaMenuItem.Click
 
         Try
 
@@ -358,7 +358,7 @@ Partial Public Class FMatVPartidas
 #End Region
 
 
-    Private Sub EnviarPorEmailMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EnviarPorEmailMenuItem_Click(sender As Object, e As EventArgs) Handles EnviarPorEmailMenuItem.Click
 
         Try
 
@@ -385,7 +385,7 @@ Partial Public Class FMatVPartidas
     End Sub
 
 #Region "Excelerator"
-    Private Sub GenerarExcelMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GenerarExcelMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarExcelMenuItem.Click
         Try
             ' ===== Excelerator =====
             Dim Id = StrT.Datos.Grid.Actual(_StrGrid, Nothing)

@@ -68,7 +68,7 @@ Partial Public Class FMatVRomaneo
 
     End Sub
 
-    Private Sub ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem.Click
         Try
             Dim formato As String = ModGlobal._ST.Core.ParametroConfiguracion("MatVFmtRmExportacion")
             If StrInputBox("Formato de exportacion:", formato, False, False, "", False, False, False, False) Then
@@ -226,7 +226,7 @@ Partial Public Class FMatVRomaneo
         TGanadero_Leave(Nothing, Nothing)
     End Sub
 
-    Private Sub TTercero_Leave(sender As Object, e As EventArgs)
+    Private Sub TTercero_Leave(sender As Object, e As EventArgs) Handles TTercero.Leave
         ' A semicolon means several codes were entered, so no single name is looked up.
         If InStr(TTercero.Text, ";") > 0 Then
             LTercero.Text = "(Varios)"
@@ -243,23 +243,23 @@ Partial Public Class FMatVRomaneo
     End Sub
 
 
-    Private Sub SeleccionHigadoNoApto_Click(sender As Object, e As EventArgs)
+    Private Sub SeleccionHigadoNoApto_Click(sender As Object, e As EventArgs) Handles SeleccionHigadoNoApto.Click
         Datos.CambiarSeleccion(Seleccion, "MV_PartidasLin", "HigadoNoApto", "", True, "", "1", "Id,Linea", LInfo)
     End Sub
 
-    Private Sub SeleccionObsHigados_Click(sender As Object, e As EventArgs)
+    Private Sub SeleccionObsHigados_Click(sender As Object, e As EventArgs) Handles SeleccionObsHigados.Click
         Datos.CambiarSeleccion(Seleccion, "MV_PartidasLin", "ObsHigado", "", True, "", "", "Id,Linea", LInfo)
     End Sub
 
-    Private Sub SeleccionCambiarPrecinto1MenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SeleccionCambiarPrecinto1MenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionCambiarPrecinto1MenuItem.Click
         Datos.CambiarSeleccion(Seleccion, "MV_PartidasLin", "Precinto1", "", True, "", "", "Id,Linea", LInfo)
     End Sub
 
-    Private Sub SeleccionCambiarPrecinto2MenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SeleccionCambiarPrecinto2MenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionCambiarPrecinto2MenuItem.Click
         Datos.CambiarSeleccion(Seleccion, "MV_PartidasLin", "Precinto2", "", True, "", "", "Id,Linea", LInfo)
     End Sub
 
-    Private Sub SeleccionDesplazarPrecintosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SeleccionDesplazarPrecintosMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionDesplazarPrecintosMenuItem.Click
         Try
             Dim dt As DataTable = Seleccion()
             If dt IsNot Nothing AndAlso Seleccion.Rows.Count > 0 Then
@@ -387,11 +387,11 @@ Partial Public Class FMatVRomaneo
             MostrarError(ex, "")
         End Try
     End Function
-    Private Sub TSB_EditarPrecios_Click(sender As Object, e As EventArgs)
+    Private Sub TSB_EditarPrecios_Click(sender As Object, e As EventArgs) Handles TSB_EditarPrecios.Click
         BloquearMenus(True)
     End Sub
 
-    Private Sub TSB_ConfirmarCambios_Click(sender As Object, e As EventArgs)
+    Private Sub TSB_ConfirmarCambios_Click(sender As Object, e As EventArgs) Handles TSB_ConfirmarCambios.Click
         Try
             Dim Informe As New SW.FListaMensajes
             Dim NumActualizados As Integer = 0
@@ -445,7 +445,7 @@ Partial Public Class FMatVRomaneo
         End Try
     End Sub
 
-    Private Sub AplicarPrecioCompraMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AplicarPrecioCompraMenuItem_Click(sender As Object, e As EventArgs) Handles AplicarPrecioCompraMenuItem.Click
         Try
             Dim Datos As DataTable = _StrGrid.Seleccion
             If Datos Is Nothing OrElse Datos.Rows.Count = 0 Then
@@ -498,7 +498,7 @@ Partial Public Class FMatVRomaneo
         End Try
     End Sub
 
-    Private Sub DefinicionPreciosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DefinicionPreciosMenuItem_Click(sender As Object, e As EventArgs) Handles DefinicionPreciosMenuItem.Click
         Try
             _ST.Core.Empresa.MatV.Tarifas.WinPantallaMaestro(MdiParent, "")
         Catch ex As Exception

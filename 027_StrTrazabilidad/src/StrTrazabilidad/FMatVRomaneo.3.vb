@@ -6,7 +6,7 @@ Namespace StrTrazabilidad
 Partial Public Class FMatVRomaneo
     Inherits System.Windows.Forms.Form
 
-    Private Sub AplicarArticuloCompraMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AplicarArticuloCompraMenuItem_Click(sender As Object, e As EventArgs) Handles AplicarArticuloCompraMenuItem.Click
         Try
             Dim tb = _StrGrid.Seleccion
             If tb Is Nothing OrElse tb.Rows.Count = 0 Then
@@ -44,7 +44,7 @@ Partial Public Class FMatVRomaneo
 
     End Sub
 
-    Private Sub IncrementarPrecioToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub IncrementarPrecioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IncrementarPrecioToolStripMenuItem.Click
         Try
             Dim t As DataTable = _StrGrid.Seleccion
             If t Is Nothing OrElse t.Rows.Count = 0 Then
@@ -95,15 +95,15 @@ Partial Public Class FMatVRomaneo
 
     End Sub
 
-    Private Sub BPartidaDesde_Click(sender As Object, e As EventArgs)
+    Private Sub BPartidaDesde_Click(sender As Object, e As EventArgs) Handles BPartidaDesde.Click
         MostrarCalendario(TPartidaDesde)
     End Sub
 
-    Private Sub BPartidaHasta_Click(sender As Object, e As EventArgs)
+    Private Sub BPartidaHasta_Click(sender As Object, e As EventArgs) Handles BPartidaHasta.Click
         MostrarCalendario(TPartidaHasta)
     End Sub
 
-    Private Sub ActualAnalizarPrecioMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ActualAnalizarPrecioMenuItem_Click(sender As Object, e As EventArgs) Handles ActualAnalizarPrecioMenuItem.Click
         Try
 
             Dim oRp As DataRow = Nothing

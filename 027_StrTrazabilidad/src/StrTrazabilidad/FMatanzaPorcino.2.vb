@@ -26,7 +26,7 @@ Partial Public Class FMatanzaPorcino
 #End Region
 
 #Region "Funciones Compra"
-    Private Sub BComprar_Click(sender As Object, e As EventArgs)
+    Private Sub BComprar_Click(sender As Object, e As EventArgs) Handles BComprar.Click
         Try
 
             Dim CodTercero$ = TCodTercero.Text, Partida$ = TPartida.Text, Sql$, SqlIva$, SqlDetalle$, CodLiq$, SqlArti$

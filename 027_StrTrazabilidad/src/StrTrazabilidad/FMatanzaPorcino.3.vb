@@ -101,7 +101,7 @@ Partial Public Class FMatanzaPorcino
 #End Region
 
 #Region "Filtro"
-    Private Sub BPartida_Click(sender As Object, e As EventArgs)
+    Private Sub BPartida_Click(sender As Object, e As EventArgs) Handles BPartida.Click
 
         Try
             If TCodTercero.Text <> "" Then
@@ -119,13 +119,13 @@ Partial Public Class FMatanzaPorcino
             SW.Util.MostrarError(ex)
         End Try
     End Sub
-    Private Sub BPartida_Enter(sender As Object, e As EventArgs)
+    Private Sub BPartida_Enter(sender As Object, e As EventArgs) Handles BPartida.Enter
         Try
             TPartida.SelectAll()
         Catch
         End Try
     End Sub
-    Private Sub BPartida_Leave(sender As Object, e As EventArgs)
+    Private Sub BPartida_Leave(sender As Object, e As EventArgs) Handles BPartida.Leave
         Dim I As Integer
         Try
             ' Several suppliers are separated by ";". A batch only makes sense for a single
@@ -166,7 +166,7 @@ Partial Public Class FMatanzaPorcino
             Return Nothing
         End Try
     End Function
-    Private Sub MeMaquilaDesmarcar_Click(sender As Object, e As EventArgs)
+    Private Sub MeMaquilaDesmarcar_Click(sender As Object, e As EventArgs) Handles MeMaquilaDesmarcar.Click
         If PuedoCambiarSeleccion() Then
             ' Writes "0" to CH_ES_MAQUILA, which the toll-processing filter then treats as not
             ' toll.
@@ -174,14 +174,14 @@ Partial Public Class FMatanzaPorcino
         End If
     End Sub
 
-    Private Sub MeMaquilaMarcar_Click(sender As Object, e As EventArgs)
+    Private Sub MeMaquilaMarcar_Click(sender As Object, e As EventArgs) Handles MeMaquilaMarcar.Click
         If PuedoCambiarSeleccion() Then
             ' Writes "1", the value the toll-processing filter selects.
             StrT.Datos.CambiarSeleccion(Seleccion, _TablaMat, "CH_ES_MAQUILA", "Marcar como maquila", True, "1", "", "ID", LInfo)
         End If
     End Sub
 
-    Private Sub TCentro_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub TCentro_DoubleClick(sender As Object, e As EventArgs) Handles TCentro.DoubleClick
         Try
             Dim ElxKey As String = ""
             Dim Partida As String = ""
@@ -275,14 +275,14 @@ Partial Public Class FMatanzaPorcino
     End Function
 
 
-    Private Sub TFecha_0_Leave(sender As Object, e As EventArgs)
+    Private Sub TFecha_0_Leave(sender As Object, e As EventArgs) Handles TFecha_0.Leave
         Try
             ' Shows the weekday name of a valid date as a tooltip.
             If IsDate(TFecha_0.Text) Then ToolTip1.SetToolTip(TFecha_0, Format(TFecha_0.Text, "dddd"))
         Catch
         End Try
     End Sub
-    Private Sub TFecha_1_Leave(sender As Object, e As EventArgs)
+    Private Sub TFecha_1_Leave(sender As Object, e As EventArgs) Handles TFecha_1.Leave
         Try
             If IsDate(TFecha_1.Text) Then ToolTip1.SetToolTip(TFecha_1, Format(TFecha_1.Text, "dddd"))
         Catch
@@ -510,14 +510,14 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Function
 
-    Private Sub BRellenar_Click(sender As Object, e As EventArgs)
+    Private Sub BRellenar_Click(sender As Object, e As EventArgs) Handles BRellenar.Click
         RellenaLV()
 
     End Sub
 #End Region
 
 #Region "Menu impresora"
-    Private Sub MeConfiguracionImpresora_Click(sender As Object, e As EventArgs)
+    Private Sub MeConfiguracionImpresora_Click(sender As Object, e As EventArgs) Handles MeConfiguracionImpresora.Click
         Try
 
 

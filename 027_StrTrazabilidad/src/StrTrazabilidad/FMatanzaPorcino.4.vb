@@ -197,13 +197,13 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Function
 
-    Private Sub BGenPartida_Click(sender As Object, e As EventArgs)
+    Private Sub BGenPartida_Click(sender As Object, e As EventArgs) Handles BGenPartida.Click
 
         GenerarPartida()
 
     End Sub
 
-    Private Sub CoTransformacionTipo_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CoTransformacionTipo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoTransformacionTipo.SelectedIndexChanged
         Try
             Select Case CoTransformacionTipo.SelectedIndex
                 Case 0
@@ -236,11 +236,11 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub BNuevo_Click(sender As Object, e As EventArgs)
+    Private Sub BNuevo_Click(sender As Object, e As EventArgs) Handles BNuevo.Click
         ClMatanzaPorcino.NuevoRegistro(_TablaMat)
     End Sub
 
-    Private Sub LGenericosNumero_Click(sender As Object, e As EventArgs)
+    Private Sub LGenericosNumero_Click(sender As Object, e As EventArgs) Handles LGenericosNumero.Click
         Try
             Dim SQL As String
             Dim Condicion As String
@@ -263,7 +263,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub StrInformesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StrInformesMenuItem_Click(sender As Object, e As EventArgs) Handles StrInformesMenuItem.Click
         Try
             Dim Filtro As String = DimeFiltro("M")
             _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme("MT", Filtro)
@@ -272,7 +272,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeSeleccionaActArticulos_Click(sender As Object, e As EventArgs)
+    Private Sub MeSeleccionaActArticulos_Click(sender As Object, e As EventArgs) Handles MeSeleccionaActArticulos.Click
 
         Try
             ' Any non-zero SoloVisualiza value blocks the update before the selection is checked.
@@ -316,7 +316,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeIncEvdebex_Click(sender As Object, e As EventArgs)
+    Private Sub MeIncEvdebex_Click(sender As Object, e As EventArgs) Handles MeIncEvdebex.Click
 
         _ST.Core.Empresa.Produccion.Incidencias.WinPantallaMaestro()
 
@@ -330,7 +330,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeIncNueva_Click(sender As Object, e As EventArgs)
+    Private Sub MeIncNueva_Click(sender As Object, e As EventArgs) Handles MeIncNueva.Click
         Try
             Dim CodTerc, Partida, Clave As String
             Dim NumIncidencia, NumUnidades As Integer
@@ -445,7 +445,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub MeIncMostrar_Click(sender As Object, e As EventArgs)
+    Private Sub MeIncMostrar_Click(sender As Object, e As EventArgs) Handles MeIncMostrar.Click
         Try
             Dim Partida, CodTerc, CodCentro, SQL As String
 
@@ -469,18 +469,18 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub TCentro_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TCentro_TextChanged(sender As Object, e As EventArgs) Handles TCentro.TextChanged
 
     End Sub
 
-    Private Sub BIncidencias_Click(sender As Object, e As EventArgs)
+    Private Sub BIncidencias_Click(sender As Object, e As EventArgs) Handles BIncidencias.Click
         Try
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try
     End Sub
 
-    Private Sub RegistrarDecomisoMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RegistrarDecomisoMenuItem_Click(sender As Object, e As EventArgs) Handles RegistrarDecomisoMenuItem.Click
 
         Try
             Dim ds As DataRow = _StrGrid.FilaActual
@@ -502,7 +502,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub BLiqMaquila_Click(sender As Object, e As EventArgs)
+    Private Sub BLiqMaquila_Click(sender As Object, e As EventArgs) Handles BLiqMaquila.Click
 
         Try
             Dim CodTerc, Partida As String
@@ -537,17 +537,17 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub BTipoMat_Click(sender As Object, e As EventArgs)
+    Private Sub BTipoMat_Click(sender As Object, e As EventArgs) Handles BTipoMat.Click
 
         _Sesion.Matanza.Tipos.WinPantallaSeleccionar(TTipoMat, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
 
     End Sub
 
-    Private Sub TTipoMat_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TTipoMat_TextChanged(sender As Object, e As EventArgs) Handles TTipoMat.TextChanged
 
     End Sub
 
-    Private Sub CambiarIncidenciaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CambiarIncidenciaMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarIncidenciaMenuItem.Click
 
     End Sub
 End Class

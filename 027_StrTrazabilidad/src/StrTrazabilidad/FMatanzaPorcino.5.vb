@@ -35,7 +35,7 @@ Namespace StrTrazabilidad
             End Select
         End Function
 
-        Private Sub CambiarIncidenciaMenuItem_DropDownOpening(sender As Object, e As EventArgs)
+        Private Sub CambiarIncidenciaMenuItem_DropDownOpening(sender As Object, e As EventArgs) Handles CambiarIncidenciaMenuItem.DropDownOpening
             Try
                 For I = 1 To 9
                     ' Each slot's menu text comes from the TextoCheckN field of the current
@@ -58,7 +58,7 @@ Namespace StrTrazabilidad
         ''' sender's name. For example, "Check3ToolStripMenuItem" becomes "3", and the column
         ''' written is CHECK3.
         ''' </summary>
-        Private Sub Check1ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        Private Sub Check1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Check1ToolStripMenuItem.Click
             If PuedoCambiarSeleccion() Then
                 Dim M As ToolStripMenuItem
                 M = sender
@@ -86,7 +86,7 @@ Namespace StrTrazabilidad
             End If
         End Sub
 
-        Private Sub SeleccionBorrarMenuItem_Click(sender As Object, e As EventArgs)
+        Private Sub SeleccionBorrarMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionBorrarMenuItem.Click
             Try
                 ' Any nonzero SoloVisualiza setting makes this screen view-only, so deletion is
                 ' blocked before the confirmation dialog appears.
@@ -119,7 +119,7 @@ Namespace StrTrazabilidad
             End Try
         End Sub
 
-        Private Sub CoLista_SelectedIndexChanged(sender As Object, e As EventArgs)
+        Private Sub CoLista_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoLista.SelectedIndexChanged
             RellenaLV()
         End Sub
 
@@ -131,7 +131,7 @@ Namespace StrTrazabilidad
             ' Add cualquier inicialización después de la llamada a InitializeComponent().
         End Sub
 
-        Private Sub GenerarRegistrosAlmacenMenuItem_Click(sender As Object, e As EventArgs)
+        Private Sub GenerarRegistrosAlmacenMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarRegistrosAlmacenMenuItem.Click
             Try
                 If Seleccion() Is Nothing Then
                     MsgBox("No ha selección!!")

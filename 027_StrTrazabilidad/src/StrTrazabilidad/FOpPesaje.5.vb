@@ -137,7 +137,7 @@ Partial Friend Class FOpPesaje
     End Function
 
 
-    Private Sub CoDestino_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CoDestino_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoDestino.SelectedIndexChanged
         Try
             CoDetalleDestino.Items.Clear()
             CoDetalleDestino.DropDownStyle = ComboBoxStyle.Simple
@@ -165,7 +165,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub FOpPesaje_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub FOpPesaje_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         Try
             If e.Alt Then
@@ -253,7 +253,7 @@ Partial Friend Class FOpPesaje
 
     End Sub
 
-    Private Sub LVArticulos_LostFocus(sender As Object, e As EventArgs)
+    Private Sub LVArticulos_LostFocus(sender As Object, e As EventArgs) Handles LVArticulos.LostFocus
         Try
             ' Losing focus syncs the code box with the list selection. Errors here are ignored.
             Dim cod As String = SW.Form.Control.LV.SeleccionId(LVArticulos, False)
@@ -262,7 +262,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub LVArticulos_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub LVArticulos_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LVArticulos.SelectedIndexChanged
         Try
             Dim cod As String = SW.Form.Control.LV.SeleccionId(LVArticulos, False)
             CambiarCodArticulo(cod)
@@ -578,7 +578,7 @@ Partial Friend Class FOpPesaje
 
     End Function
 
-    Private Sub TCodArticulo_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TCodArticulo_TextChanged(sender As Object, e As EventArgs) Handles TCodArticulo.TextChanged
         Try
             If _anularTimer Then
                 CambiarArticuloManual()

@@ -123,7 +123,7 @@ Partial Friend Class FOpPesaje
             MostrarError(ex)
         End Try
     End Function
-    Private Sub LInfo_Click(sender As Object, e As EventArgs)
+    Private Sub LInfo_Click(sender As Object, e As EventArgs) Handles LInfo.Click
         Try
             Dim S As String = LInfo.Text
             ' LInfo shows "Grabado " followed by the saved element id. The prefix is removed so
@@ -222,7 +222,7 @@ Partial Friend Class FOpPesaje
 Salir:
 
     End Function
-    Private Sub GrabarRegistrosAPesoFijoMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GrabarRegistrosAPesoFijoMenuItem_Click(sender As Object, e As EventArgs) Handles GrabarRegistrosAPesoFijoMenuItem.Click
         Try
 
             If _Operacion = TiposOperacion.PT Or _Operacion = TiposOperacion.Recepcion Then
@@ -253,11 +253,11 @@ Salir:
         End Try
     End Sub
 
-    Private Sub BSeriePr_Click(sender As Object, e As EventArgs)
+    Private Sub BSeriePr_Click(sender As Object, e As EventArgs) Handles BSeriePr.Click
         _ST.Core.Empresa.Produccion.SeriesProd.WinPantallaSeleccionar(TSeriePr)
     End Sub
 
-    Private Sub LTotalKg_Click(sender As Object, e As EventArgs)
+    Private Sub LTotalKg_Click(sender As Object, e As EventArgs) Handles LTotalKg.Click
         Try
             Dim EtiTotalTodo As String = _ST.Core.ParametroConfiguracion("EtiTotalTodo")
             ' When the EtiTotalTodo setting is empty, the total label falls back to the item's
@@ -293,7 +293,7 @@ Salir:
         End Try
     End Sub
 
-    Private Sub LCodCaja_Click(sender As Object, e As EventArgs)
+    Private Sub LCodCaja_Click(sender As Object, e As EventArgs) Handles LCodCaja.Click
         Try
             ' A first click only opens a new box code and prints nothing.
             If LCodCaja.Text = "" Then
@@ -316,7 +316,7 @@ Salir:
         End Try
     End Sub
 
-    Private Sub LCodPalet_Click(sender As Object, e As EventArgs)
+    Private Sub LCodPalet_Click(sender As Object, e As EventArgs) Handles LCodPalet.Click
         Try
             If LCodPalet.Text = "" Then
                 LCodPalet.Text = _ST.Core.Empresa.ProduccionAgrupaciones.DimeNuevoSSCC(False)
@@ -334,7 +334,7 @@ Salir:
         End Try
     End Sub
 
-    Private Sub BEtiCaja_Click(sender As Object, e As EventArgs)
+    Private Sub BEtiCaja_Click(sender As Object, e As EventArgs) Handles BEtiCaja.Click
         Try
             Dim cod As String = ""
             If _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.EtiquetaCaja, cod) Then
@@ -345,7 +345,7 @@ Salir:
         End Try
     End Sub
 
-    Private Sub BEtiPalet_Click(sender As Object, e As EventArgs)
+    Private Sub BEtiPalet_Click(sender As Object, e As EventArgs) Handles BEtiPalet.Click
         Try
             Dim cod As String = ""
             If _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.EtiquetaPalet, cod) Then
@@ -357,11 +357,11 @@ Salir:
     End Sub
 
 
-    Private Sub BFechaCaducidad2_Click(sender As Object, e As EventArgs)
+    Private Sub BFechaCaducidad2_Click(sender As Object, e As EventArgs) Handles BFechaCaducidad2.Click
         frmDatosOrigen.PreguntarFechaCaducidad()
     End Sub
 
-    Private Sub ChClasificacion_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChClasificacion_CheckedChanged(sender As Object, e As EventArgs) Handles ChClasificacion.CheckedChanged
         Try
             ' Errors while toggling visibility are ignored.
             LClasificacion.Visible = ChClasificacion.Checked
@@ -370,7 +370,7 @@ Salir:
         End Try
     End Sub
 
-    Private Sub BProveedor_Click(sender As Object, e As EventArgs)
+    Private Sub BProveedor_Click(sender As Object, e As EventArgs) Handles BProveedor.Click
         Dim Res As String
         Res = _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TProveedor, True)
         If Res <> "" Then ColocaNombreProve()
@@ -383,15 +383,15 @@ Salir:
         Catch ex As Exception
         End Try
     End Function
-    Private Sub TProveedor_Leave(sender As Object, e As EventArgs)
+    Private Sub TProveedor_Leave(sender As Object, e As EventArgs) Handles TProveedor.Leave
         ColocaNombreProve()
     End Sub
 
-    Private Sub TProveedor_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TProveedor_TextChanged(sender As Object, e As EventArgs) Handles TProveedor.TextChanged
 
     End Sub
 
-    Private Sub RegistrarInicToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RegistrarInicToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RegistrarInicToolStripMenuItem.Click
         Try
             If _UltimoId <> "" Then
                 Dim Tipo As String = ""
@@ -413,7 +413,7 @@ Salir:
         End Try
     End Sub
 
-    Private Sub ListaIncidenciasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ListaIncidenciasMenuItem_Click(sender As Object, e As EventArgs) Handles ListaIncidenciasMenuItem.Click
         Try
             If _UltimoId <> "" Then
                 Dim Tipo As String = ""
@@ -474,7 +474,7 @@ Salir:
         End Try
     End Function
 
-    Private Sub CambiarParteMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CambiarParteMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarParteMenuItem.Click
         PreguntarParte(False)
     End Sub
 
@@ -490,11 +490,11 @@ Salir:
         End Try
     End Function
 
-    Private Sub LFecha_Click(sender As Object, e As EventArgs)
+    Private Sub LFecha_Click(sender As Object, e As EventArgs) Handles LFecha.Click
         SeleccionarFecha()
     End Sub
 
-    Private Sub LCliente_Click(sender As Object, e As EventArgs)
+    Private Sub LCliente_Click(sender As Object, e As EventArgs) Handles LCliente.Click
         Try
             ' The client can only be picked for PT and Piezas with no sales order. In Deposito the
             ' click just shows the deposit's client, and Recepcion ignores it.
@@ -524,16 +524,16 @@ Salir:
             MostrarError(ex)
         End Try
     End Sub
-    Private Sub LCliente_TextChanged(sender As Object, e As EventArgs)
+    Private Sub LCliente_TextChanged(sender As Object, e As EventArgs) Handles LCliente.TextChanged
         ' The name is refreshed on any text change, including ones made in code.
         LClienteNombre.Text = _ST.Core.Empresa.Terceros.DimeNombre(LCliente.Text)
     End Sub
 
-    Private Sub LMarca_Click(sender As Object, e As EventArgs)
+    Private Sub LMarca_Click(sender As Object, e As EventArgs) Handles LMarca.Click
         _ST.Core.Empresa.Marcas.WinPantallaSeleccionar(TMarca)
     End Sub
 
-    Private Sub CambiarFechaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CambiarFechaMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarFechaMenuItem.Click
         SeleccionarFecha()
     End Sub
 
@@ -552,7 +552,7 @@ Salir:
         End Try
     End Sub
 
-    Private Sub ChGenerarDatosProcesados_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChGenerarDatosProcesados_CheckedChanged(sender As Object, e As EventArgs) Handles ChGenerarDatosProcesados.CheckedChanged
 
         GrDatosProcesados.Visible = ChGenerarDatosProcesados.Checked
         ChEtiquetarConDatosProcesados.Visible = ChGenerarDatosProcesados.Checked
@@ -574,7 +574,7 @@ Salir:
         TFechaCaducidad2.Text = frmDatosOrigen.FechaCaducidad
     End Sub
 
-    Private Sub TFechaCaducidad2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TFechaCaducidad2_TextChanged(sender As Object, e As EventArgs) Handles TFechaCaducidad2.TextChanged
         frmDatosOrigen.FechaCaducidad = TFechaCaducidad2.Text
     End Sub
 

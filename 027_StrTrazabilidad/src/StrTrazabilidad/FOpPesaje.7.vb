@@ -22,7 +22,7 @@ Partial Friend Class FOpPesaje
     ''' <summary>
     ''' Any change to the article name clears the expiry date held in the origin form.
     ''' </summary>
-    Private Sub LNombreArticulo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LNombreArticulo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LNombreArticulo.TextChanged
         Try
             frmDatosOrigen.FechaCaducidad = "" 'rescatada 13/03/22
         Catch ex As Exception
@@ -166,7 +166,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Function
 
-    Private Sub CapturarArticuloParteLectorMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CapturarArticuloParteLectorMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CapturarArticuloParteLectorMenuItem.Click
         PesajePorEan128()
     End Sub
 
@@ -181,7 +181,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub MostrarEntradaTransfMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MostrarEntradaTransfMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MostrarEntradaTransfMenuItem.Click
         Try
 
             ' A label text that is not a valid date raises here and is shown by the handler below.
@@ -212,7 +212,7 @@ Partial Friend Class FOpPesaje
 
     End Sub
 
-    Private Sub BEan128_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BEan128_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BEan128.Click
         Try
 
             ' Only fields the reader filled, meaning non-empty or non-zero, overwrite the current
@@ -267,7 +267,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub LClasificador_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LClasificador_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LClasificador.Click
         Try
             If Not ChAgruparPorDespiece.Checked Then
                 MsgBox("Clasificador desactivado. Debe agrupar por despiece")
@@ -282,7 +282,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub ChParteCompleto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChParteCompleto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChParteCompleto.CheckedChanged
         CambiarParte(Parte, False)
     End Sub
 
@@ -314,13 +314,13 @@ Partial Friend Class FOpPesaje
         End Try
     End Function
 
-    Private Sub PesajePorTipoMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PesajePorTipoMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PesajePorTipoMenuItem.Click
 
         WPantalla_PesajePorTipos()
 
     End Sub
 
-    Private Sub TimerArticulo_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerArticulo_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerArticulo.Tick
         Try
             ' The flag is set and the timer is stopped before the change. This makes the timer act
             ' once per start and keeps it from firing again while CambiarArticuloManual runs.
@@ -332,7 +332,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub CoEstado_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CoEstado_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CoEstado.VisibleChanged
         Try
             LEstadoArticulo.Visible = Not CoEstado.Visible
         Catch ex As Exception
@@ -340,12 +340,12 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub ChFiltrarArticulosPorSerie_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChFiltrarArticulosPorSerie_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChFiltrarArticulosPorSerie.CheckedChanged
         RellenaArticulos()
     End Sub
 
 
-    Private Sub TSeriePr_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TSeriePr_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSeriePr.TextChanged
         Try
             If ChFiltrarArticulosPorSerie.Checked Then
                 RellenaArticulos()
@@ -361,15 +361,15 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub BBorrarSsccCaja_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BBorrarSsccCaja_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBorrarSsccCaja.Click
         LCodCaja.Text = ""
     End Sub
 
-    Private Sub BBorrarSsccPalet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BBorrarSsccPalet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBorrarSsccPalet.Click
         LCodPalet.Text = ""
     End Sub
 
-    Private Sub CoDetalleOrigen_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CoDetalleOrigen_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CoDetalleOrigen.Leave
         Try
             If CoDetalleOrigen.Text <> "" Then
                 Select Case CoDetalleOrigen.Text.Length
@@ -388,7 +388,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub PesajePorVozMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PesajePorVozMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PesajePorVozMenuItem.Click
         Try
             Dim F As New XF_PesajePorVoz(Me, Parte)
             F.ShowDialog()
@@ -397,12 +397,12 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub BIncidencia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BIncidencia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BIncidencia.Click
         RegistrarInicToolStripMenuItem_Click(Nothing, Nothing)
     End Sub
 
 
-    Private Sub PesajePorClasificadorMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PesajePorClasificadorMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PesajePorClasificadorMenuItem.Click
         Try
             ' Checks run in this order and only the first missing value is reported.
             If CoDetalleDestino.Text = "" Then
@@ -423,7 +423,7 @@ Partial Friend Class FOpPesaje
 
     End Sub
 
-    Private Sub FlejadoModBusMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FlejadoModBusMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FlejadoModBusMenuItem.Click
         Try
             If _FlejadoModBusTCP IsNot Nothing Then
                 Dim Fr As New StrModbusTcp.FCinta(_FlejadoModBusTCP.ModBusTCP) 'revision 18/02/22-e07
@@ -438,7 +438,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub LectorDeCajasYDeEtiPiezaMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LectorDeCajasYDeEtiPiezaMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LectorDeCajasYDeEtiPiezaMenuItem.Click
         Try
 
             Throw New Exception("No implementado")
@@ -458,7 +458,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub LParte_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LParte_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LParte.TextChanged
         Try
             ' Returns while Logistica is not yet set, so LParte2 and the transmit button are not
             ' updated during setup.
@@ -475,7 +475,7 @@ Partial Friend Class FOpPesaje
             SW.Util.MostrarError(ex, "")
         End Try
     End Sub
-    Private Sub BTransmitirParte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BTransmitirParte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTransmitirParte.Click
         Try
             If Parte = "" Then
                 MsgBox("No hay parte")
@@ -525,15 +525,15 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub BGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BGrabar.Click
         PulsarGrabar(True)
     End Sub
 
-    Private Sub Visor1_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Visor1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Visor1.Load
 
     End Sub
 
-    Private Sub BFinRecepcion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BFinRecepcion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BFinRecepcion.Click
         Try
             Me.FinalizarRecepcion()
         Catch ex As Exception
@@ -541,7 +541,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub IniciarPuntoIdEcmMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub IniciarPuntoIdEcmMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IniciarPuntoIdEcmMenuItem.Click
         IniciarPuntoIdEcm()
     End Sub
 
@@ -567,7 +567,7 @@ Partial Friend Class FOpPesaje
 
     End Sub
 
-    Private Sub XtraTabC_SelectedPageChanged(ByVal sender As Object, ByVal e As TabPageChangedEventArgs)
+    Private Sub XtraTabC_SelectedPageChanged(ByVal sender As Object, ByVal e As TabPageChangedEventArgs) Handles XtraTabC.SelectedPageChanged
         Try
             ' Each tab is refilled when it is selected, so its data is current when shown.
             If XtraTabC.SelectedTabPage Is XtraTabPageResumen Then
@@ -585,7 +585,7 @@ Partial Friend Class FOpPesaje
         End Try
     End Sub
 
-    Private Sub LLArticulo_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LLArticulo_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LLArticulo.DoubleClick
 
         Try
             ' A double-click switches the summary grid between the tile view and the table view.
@@ -600,15 +600,15 @@ Partial Friend Class FOpPesaje
 
     End Sub
 
-    Private Sub ChResumenArticulo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChResumenArticulo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChResumenArticulo.CheckedChanged
         RellenaResumen()
     End Sub
 
-    Private Sub ChResumenFiltroPuesto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChResumenFiltroPuesto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChResumenFiltroPuesto.CheckedChanged
         RellenaResumen()
     End Sub
 
-    Private Sub BBorrarPesada_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BBorrarPesada_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBorrarPesada.Click
 
         Try
             If _strGridDetalle IsNot Nothing Then

@@ -11,7 +11,7 @@ Namespace StrTrazabilidad
             Deposito = 3
         End Enum
 
-        Private Sub GrupoArticulosMenuItem_Click(sender As Object, e As EventArgs)
+        Private Sub GrupoArticulosMenuItem_Click(sender As Object, e As EventArgs) Handles GrupoArticulosMenuItem.Click
             Try
                 Dim s As String
                 ' Only piece and PT operations have a configured group type; any other operation
@@ -56,7 +56,7 @@ Namespace StrTrazabilidad
             End Try
         End Sub
 
-        Private Sub CambiarFechaCaducidadMenuItem_Click(sender As Object, e As EventArgs)
+        Private Sub CambiarFechaCaducidadMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarFechaCaducidadMenuItem.Click
             frmDatosOrigen.PreguntarFechaCaducidad()
         End Sub
 
@@ -64,7 +64,7 @@ Namespace StrTrazabilidad
             GenerarRistraEtiquetasPiezas(False)
         End Sub
 
-        Private Sub GenerarRistraHijasMenuItem_Click(sender As Object, e As EventArgs)
+        Private Sub GenerarRistraHijasMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarRistraHijasMenuItem.Click
             ' True selects sub-piece labels; the piece menu item passes False.
             GenerarRistraEtiquetasPiezas(True)
         End Sub

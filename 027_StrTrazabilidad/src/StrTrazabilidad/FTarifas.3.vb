@@ -8,7 +8,7 @@ Partial Public Class FTarifas
     Public WithEvents TFecha As TextBox
     Public WithEvents TContrato As TextBox
 
-    Private Sub TSB_PreciosQuitarFechaBaja_Click(sender As Object, e As EventArgs)
+    Private Sub TSB_PreciosQuitarFechaBaja_Click(sender As Object, e As EventArgs) Handles TSB_PreciosQuitarFechaBaja.Click
         Try
             If _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TARIFAS_EDITAR", True) Then
                 If DataGr.StrGr.SelectedRows.Count > 0 Then
@@ -40,7 +40,7 @@ Partial Public Class FTarifas
         End Try
     End Sub
 
-    Private Sub TSB_PreciosEditar_ButtonClick(sender As Object, e As EventArgs)
+    Private Sub TSB_PreciosEditar_ButtonClick(sender As Object, e As EventArgs) Handles TSB_PreciosEditar.ButtonClick
         Try
             If _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TARIFAS_EDITAR", True) Then
                 ' Editing turns on only when the price column exists; ColocarColumnaEditar still
@@ -77,7 +77,7 @@ Partial Public Class FTarifas
 
         End Try
     End Function
-    Private Sub EditarOrdenImprMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EditarOrdenImprMenuItem_Click(sender As Object, e As EventArgs) Handles EditarOrdenImprMenuItem.Click
         Try
             If _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TARIFAS_EDITAR", True) Then
                 ' The column is shown, painted white and made writable so the user can see which
@@ -97,7 +97,7 @@ Partial Public Class FTarifas
         End Try
     End Sub
 
-    Private Sub EditarRegistroToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EditarRegistroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarRegistroToolStripMenuItem.Click
         Try
             ' The user name is upper-cased first, so the match against STR and SYSTEM ignores
             ' case.
@@ -128,7 +128,7 @@ Partial Public Class FTarifas
         End Try
     End Sub
 
-    Private Sub ImprimirMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImprimirMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirMenuItem.Click
         Try
             ' DimeTarifas returns price list codes separated by ';', or an empty string when there
             ' is nothing to print.
@@ -146,7 +146,7 @@ Partial Public Class FTarifas
         End Try
     End Sub
 
-    Private Sub EditarOperacionesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EditarOperacionesMenuItem_Click(sender As Object, e As EventArgs) Handles EditarOperacionesMenuItem.Click
         Try
             If _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TARIFAS_EDITAR", True) Then
                 ' Same pattern as print order editing, applied to the operation column.
@@ -164,7 +164,7 @@ Partial Public Class FTarifas
         End Try
     End Sub
 
-    Private Sub TSB_VerPrecios_Click(sender As Object, e As EventArgs)
+    Private Sub TSB_VerPrecios_Click(sender As Object, e As EventArgs) Handles TSB_VerPrecios.Click
         Try
             Dim cTarifa As String = StrTrazabilidad.StrT.Datos.Grid.Actual(_StrGridTarifas)
             If cTarifa <> "" Then
@@ -178,7 +178,7 @@ Partial Public Class FTarifas
         End Try
     End Sub
 
-    Private Sub OTipo_0_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub OTipo_0_CheckedChanged(sender As Object, e As EventArgs) Handles OTipo_0.CheckedChanged
         ' New prices cannot be added while OTipo_2 is selected.
         TSB_PreciosNuevo.Enabled = Not OTipo_2.Checked
         RellenaLista()
@@ -198,15 +198,15 @@ Partial Public Class FTarifas
         RellenaLvTarifas()
     End Sub
 
-    Private Sub ContratosMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ContratosMenuItem_Click(sender As Object, e As EventArgs) Handles ContratosMenuItem.Click
         _Sesion.ContratosTarifa.WinPantallaMaestro(Me.ParentForm)
     End Sub
 
-    Private Sub BContrato_Click(sender As Object, e As EventArgs)
+    Private Sub BContrato_Click(sender As Object, e As EventArgs) Handles BContrato.Click
         _Sesion.ContratosTarifa.WinPantallaSeleccionarContrato(TTarifa.Text, TContrato)
     End Sub
 
-    Private Sub RastrearPrecioMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RastrearPrecioMenuItem_Click(sender As Object, e As EventArgs) Handles RastrearPrecioMenuItem.Click
         Try
             Dim Venta As Boolean
             If MsgBox("Es tarifa de venta?", vbYesNo) = vbYes Then
