@@ -231,5 +231,49 @@ Partial Public Class FTarifas
         End Try
     End Sub
 
+    Private Sub FTarifas_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Try
+            SW.Form.Posicion.Recuperar(Me, "TARIFAS")
+            TTarifa.Text = z_Tarifa & ""
+            TArticulo.Text = z_Articulo & ""
+            RellenaLvTarifas()
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The first activation shows the prices when the caller named a price list or an article.
+    ''' </summary>
+    Private Sub FTarifas_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If _FormularioActivado Then Exit Sub
+        _FormularioActivado = True
+        If TTarifa.Text <> "" OrElse TArticulo.Text <> "" Then
+            TabC.SelectedIndex = 1
+            RellenaLista()
+        End If
+    End Sub
+
+    Private Sub FTarifas_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If _EditandoPrecios OrElse _EditandoOperaciones OrElse _EditandoOrdenImpr Then
+            If MsgBox("Hay una edición en curso. ¿Cerrar sin grabar?", vbYesNo) <> vbYes Then
+                e.Cancel = True
+                Exit Sub
+            End If
+        End If
+        SW.Form.Posicion.Guardar(Me, "TARIFAS")
+    End Sub
+
+    ''' <summary>
+    ''' KeyPreview is on: F5 fills the tab in view again and Escape closes.
+    ''' </summary>
+    Private Sub FTarifas_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        Select Case e.KeyCode
+            Case Keys.F5
+                If TabC.SelectedIndex = 1 Then RellenaLista() Else RellenaLvTarifas()
+            Case Keys.Escape
+                Me.Close()
+        End Select
+    End Sub
 End Class
 End Namespace
