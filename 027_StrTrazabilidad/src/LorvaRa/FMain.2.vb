@@ -419,7 +419,7 @@ Partial Public Class FMain
 
     End Sub
 
-    Private Sub GenerarHTMLToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GenerarHTMLToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarHtmlMenuItem.Click
         Try
 
             Dim Maestro = New __Html(_ST.Core.Conexion)

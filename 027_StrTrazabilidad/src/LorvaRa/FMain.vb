@@ -99,7 +99,7 @@ Partial Public Class FMain
         Doc.Elementos.PantallaLista(Me, FElementosLista.tiposRegistros.Transformado)
     End Sub
 
-    Private Sub EscandallosTeóricosToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EscandallosTeóricosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EscandallosTeoricosMenuItem.Click
         ModIniciarPantallas.IniciarEscandallosTeoricos(Me)
     End Sub
 
@@ -330,7 +330,7 @@ Partial Public Class FMain
         MostrarBarraVerticalMenu.Checked = False
     End Sub
 
-    Private Sub ArticulosButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArticulosButton.Click
+    Private Sub ArticulosButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArticulosButton.Click, ArtículosToolStripMenuItem.Click
         Datos.Articulos.PantallaLista(Me)
     End Sub
 
@@ -382,7 +382,7 @@ Partial Public Class FMain
     '' ARTICULOS
     '
 
-    Private Sub TarifasButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TarifasButton.Click
+    Private Sub TarifasButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TarifasButton.Click, PreciosYTarifasToolStripMenuItem.Click
         StrT.Datos.Tarifas.PantallaLista(Me)
     End Sub
 
@@ -396,7 +396,7 @@ Partial Public Class FMain
 
     '' TERCEROS
     '
-    Private Sub TercerosButton_ButtonClick(sender As System.Object, e As EventArgs) Handles TercerosButton.ButtonClick
+    Private Sub TercerosButton_ButtonClick(sender As System.Object, e As EventArgs) Handles TercerosButton.ButtonClick, TercerosToolStripMenuItem.Click
         Datos.Terceros.PantallaLista(Me)
     End Sub
 
@@ -440,11 +440,11 @@ Partial Public Class FMain
         End If
     End Sub
 
-    Private Sub OperacionesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OperacionesButton.Click
+    Private Sub OperacionesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OperacionesButton.Click, OperacionesDeRegistroDeDatosToolStripMenuItem.Click
         Operaciones.Iniciar(Me)
     End Sub
 
-    Private Sub VentasFraNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VentasFraNuevo.Click
+    Private Sub VentasFraNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VentasFraNuevo.Click, NuevaFacturaToolStripMenuItem1.Click
         Doc.Fra.PantallaNueva(False)
     End Sub
 

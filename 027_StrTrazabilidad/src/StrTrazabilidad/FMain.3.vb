@@ -27,7 +27,7 @@ Partial Public Class FMain
         StrT.Doc.PedC.PantallaNuevo()
     End Sub
 
-    Private Sub RecepcionDePedidosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasRecepcion.Click
+    Private Sub RecepcionDePedidosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasRecepcion.Click, RecepcionPedidosMenuItem.Click
         StrT.Doc.AlbC.PantallaRecepcion()
     End Sub
 
@@ -194,7 +194,7 @@ Partial Public Class FMain
         StrT.Datos.Articulos.PantallaLista(Me, False)
     End Sub
 
-    Private Sub ParametrizaciónToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ParametrizaciónToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ParametrizacionMenuItem.Click
         Try
             Dim f1 As New FParametros()
             ' IniciarParametros is set after the dialog closes whatever its result, so cancelling
@@ -373,7 +373,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub SalidaDeDepósitoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SalidaDeDepósitoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DepoCliSalidaMenuItem.Click
         ' Same order as deposit entry: EjecutarScic first, and the built-in exit screen only when
         ' it returns False.
         If Not StrT.Datos.EjecutarScic("/DEPO_SALIDA") Then

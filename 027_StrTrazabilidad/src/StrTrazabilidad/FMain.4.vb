@@ -47,7 +47,7 @@ Partial Public Class FMain
 
 #End Region
 
-    Private Sub ToolStripMenuItem5_Click_1(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem5_Click_1(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
         StrT.Informes.StrReportsIniciar("STRReports.ControlImpresionStrReports")
     End Sub
 
@@ -628,7 +628,7 @@ Partial Public Class FMain
         StrT.Etiquetas.PantallaLista(Me)
     End Sub
 
-    Private Sub AlmacenPosicionesMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlmacenPosicionesMenuItem_Click(sender As Object, e As EventArgs) Handles AmacenPosicionesMenuItem.Click
         Try
             ' Only locations that are not annulled and are managed by positions are offered.
             Dim UbiWhere = "FechaAnulacion IS NULL and CAST(CH_Por_Posiciones AS BIT)=1"
@@ -692,6 +692,41 @@ Partial Public Class FMain
 
     Private Sub DatosBasicosEquivalenciasMenuItem_Click(sender As Object, e As EventArgs) Handles DatosBasicosEquivalenciasMenuItem.Click
         StrT.Datos.Equivalencias.PantallaLista(Me)
+    End Sub
+    Private Sub ComprasNuevoPedidoMenuItem_Click(sender As Object, e As EventArgs) Handles NuevoPedidoToolStripMenuItem.Click
+        StrT.Doc.PedC.PantallaNuevo()
+    End Sub
+
+    Private Sub ComprasListaDePedidosMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasListaDePedidosMenuItem.Click
+        StrT.Doc.PedC.PantallaLista(Me, "")
+    End Sub
+
+    Private Sub ComprasNuevoAlbaranMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasNuevoAlbaranMenuItem.Click
+        StrT.Doc.AlbC.PantallaNuevo("")
+    End Sub
+
+    Private Sub VentasNuevoPedidoMenuItem_Click(sender As Object, e As EventArgs) Handles VentasNuevoPedidoMenuItem.Click
+        StrT.Doc.PedV.PantallaNuevo(Me)
+    End Sub
+
+    Private Sub VentasListaDePedidosMenuItem_Click(sender As Object, e As EventArgs) Handles VentasListaDePedidosMenuItem.Click
+        StrT.Doc.PedV.PantallaLista(Me, "")
+    End Sub
+
+    Private Sub VentasNuevoAlbaranMenuItem_Click(sender As Object, e As EventArgs) Handles NuevoAlbaránToolStripMenuItem.Click
+        StrT.Doc.AlbV.PantallaNuevo(Me)
+    End Sub
+
+    Private Sub MatVInfoGanaderosMenuItem_Click(sender As Object, e As EventArgs) Handles MatVInfoGanaderosMenuItem.Click
+        StrT.Doc.MatV.PantallaInfoGanaderos()
+    End Sub
+
+    Private Sub TemporizadorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TemporizadorToolStripMenuItem.Click
+        ModIniciarPantallas.IniciarTemporizador(Me, False)
+    End Sub
+
+    Private Sub SalirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalirToolStripMenuItem.Click
+        Me.Close()
     End Sub
 End Class
 End Namespace
