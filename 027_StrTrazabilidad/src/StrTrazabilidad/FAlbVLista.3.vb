@@ -840,5 +840,25 @@ Partial Public Class FAlbVLista
     Private Sub NuevoAlbaranMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoAlbaranMenuItem1.Click
         StrT.Doc.AlbV.PantallaNuevo(MdiParent, "", "", "")
     End Sub
+    ''' <summary>
+    ''' The caller sets _VerAlbaranes and _CodFactura before showing the list: the mode chooses
+    ''' CoPreparados (0 orders, 1 delivery notes, 2 both; see OcultarControles) and the list is filled.
+    ''' </summary>
+    Private Sub FAlbVLista_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Try
+            SW.Form.Posicion.Recuperar(Me, "ALBV_LISTA")
+            If CoPreparados.Items.Count = 0 Then CoPreparados.Items.AddRange({"Pedidos", "Albaranes", "Todos"})
+            CoPreparados.SelectedIndex = If(_VerAlbaranes, 1, 0)
+            If _CodFactura <> "" Then TFactura.Text = _CodFactura
+            OcultarControles()
+            RellenaLV()
+        Catch ex As Exception
+            MostrarError(ex)
+        End Try
+    End Sub
+
+    Private Sub FAlbVLista_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        SW.Form.Posicion.Guardar(Me, "ALBV_LISTA")
+    End Sub
 End Class
 End Namespace
