@@ -658,6 +658,7 @@ CREATE TABLE MRP_FormulasLin (
     Ud_IN decimal(18,4),
     Cantidad_OUT decimal(18,4),
     Ud_OUT decimal(18,4),
+    Objetivo_OUT decimal(18,4),
     PRIMARY KEY (TipoFormula, Formula, Version, Linea)
 );
 

@@ -1,0 +1,52 @@
+' Formulas (XF_Formulas): the list of formulas and their lines, and preparing one (XF_FormulasPreparar)
+' for another quantity, which scales its ingredient and product lines.
+Public Class FormulasTests
+
+    <Fact>
+    Public Sub UnaFormulaSePreparaEscaladaALaCantidadPedida()
+        Using b As New Base
+            b.Sql("DELETE FROM MRP_Formulas")
+            b.Sql("DELETE FROM MRP_FormulasLin")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('MP1','PT1')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('MP1', 'Pimentón')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('PT1', 'Adobo')")
+            ' Formula ADOBO of type ESP, version 1, made for 50 kg: 10 kg of paprika give 50 kg of marinade.
+            b.Sql("INSERT INTO MRP_Formulas (TipoFormula, Formula, Version, Nombre, Cantidad, Ud, Estado) VALUES ('ESP', 'ADOBO', '1', 'Adobo rojo', 50, 'kg', 'Vigente')")
+            b.Sql("INSERT INTO MRP_FormulasLin (TipoFormula, Formula, Version, Linea, TipoLinea, CodArticulo, Orden, Cantidad_IN) VALUES ('ESP', 'ADOBO', '1', 1, 'IN', 'MP1', 1, 10)")
+            b.Sql("INSERT INTO MRP_FormulasLin (TipoFormula, Formula, Version, Linea, TipoLinea, CodArticulo, Orden, Cantidad_OUT) VALUES ('ESP', 'ADOBO', '1', 2, 'OUT', 'PT1', 1, 50)")
+            Dim f = b.Mostrar(b.Core.Empresa.Formulas.WinPantallaMaestro())
+            Assert.Equal(1, Filas(f, "GridFormula").Count)
+            ' The user picks the formula in the list: its lines are shown.
+            Base.Llamar(f, "GridView1_SelectionChanged", Nothing, Nothing)
+            Assert.Empty(b.Dialogos.Vistos)
+            Assert.Equal("MP1", Filas(f, "GridIn")(0)("CodArticulo").ToString)
+            Assert.Equal("PT1", Filas(f, "GridOut")(0)("CodArticulo").ToString)
+            ' Preparing the selected formula for 120 kg: the lines are 2.4 times the formula's.
+            Dim mp, pt As Decimal()
+            Dim nombre = ""
+            b.Dialogos.Acciones("XF_FormulasPreparar") = Sub(p)
+                                                             nombre = CType(Base.Ctl(p, "LFormulaNombre"), Control).Text
+                                                             CType(Base.Ctl(p, "TCantidadPreparar"), Control).Text = "120"
+                                                             Base.Llamar(p, "BComenzar_Click", Nothing, EventArgs.Empty)
+                                                             mp = Filas(p, "GridMP").Select(Function(r) CDec(r("Cantidad"))).ToArray()
+                                                             pt = Filas(p, "GridPT").Select(Function(r) CDec(r("Cantidad"))).ToArray()
+                                                             p.Close()
+                                                         End Sub
+            Base.Llamar(f, "BBI_Preparar_ItemClick", Nothing, Nothing)
+            Assert.True(mp IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("Adobo rojo", nombre)
+            Assert.Equal({24D}, mp)
+            Assert.Equal({120D}, pt)
+        End Using
+    End Sub
+
+    ' The rows a grid of the form shows.
+    Private Shared Function Filas(f As Form, grid As String) As DataRow()
+        Dim d = CType(Base.Ctl(f, grid), DevExpress.XtraGrid.GridControl).DataSource
+        If TypeOf d Is DataView Then Return CType(d, DataView).Cast(Of DataRowView).Select(Function(r) r.Row).ToArray()
+        If TypeOf d Is DataTable Then Return CType(d, DataTable).Rows.Cast(Of DataRow).ToArray()
+        Dim ds = CType(d, DataSet)
+        Return ds.Tables(CType(Base.Ctl(f, grid), DevExpress.XtraGrid.GridControl).DataMember).Rows.Cast(Of DataRow).ToArray()
+    End Function
+
+End Class
