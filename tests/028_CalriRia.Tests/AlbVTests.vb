@@ -42,6 +42,45 @@ Public Class AlbVTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub UnAlbaranSeImprimeEnLaImpresoraPorDefecto()
+        Using b As New Base
+            Datos(b)
+            ' The report engine's tables, the note's report (a title and the customer) and its format in the settings.
+            Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.Core.dbE))
+            Dim tabla = b.Core.Empresa.Docs.TablaAlbVCab
+            b.Sql("DELETE FROM ZI_INFORMES WHERE INFORME='ALBV'")
+            b.Sql("DELETE FROM ZI_SECCIONES WHERE INFORME='ALBV'")
+            b.Sql("DELETE FROM ZI_OBJETOS WHERE INFORME='ALBV'")
+            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('ALBV', 'Albarán', 'Ventas', 1, 0, 0, 1, 1, 'DX')")
+            b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('ALBV', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'COD_PEDIDO,COD_TERCERO', '" & tabla & "', 'COD_PEDIDO', 1)")
+            b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('ALBV', 1, 1, 1, 'C', 'COD_TERCERO', 1, 0, 0, 0)")
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='AlbVCodImpresion'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('AlbVCodImpresion', 'ALBV', '*', '*', '*')")
+            Dim f = b.Mostrar(New FAlbVEditar(b.Core) With {._CodigoPedido = "", ._CodTercero = "C1", ._CodCentro = "", ._TipoTercero = "CLI", ._EsPedido = False, ._EsAlbaranDirecto = True})
+            Base.Llamar(f, "BLineas_Click", Base.Ctl(f, "BLineas"), EventArgs.Empty)
+            Dim cod = f._CodigoPedido
+            Assert.Equal(1, b.Core.Empresa.Docs.AlbV.GrabarLineaPedido(cod, CodArt:="A1", UdsPedido:=1, KgsPedido:=12.5, Precio:=4, UdReal:=1, KgReal:=12.5))
+            ' The print button sends the note to the default printer (CUPS), where it ends as a completed job.
+            Dim antes = Trabajos()
+            Base.Llamar(f, "TSB_Imprimir_ButtonClick", Base.Ctl(f, "TSB_Imprimir"), EventArgs.Empty)
+            Assert.Empty(b.Dialogos.Vistos)
+            Dim fin = Now.AddSeconds(20)
+            Do While Trabajos() = antes AndAlso Now < fin
+                Base.Pausa(500)
+            Loop
+            Assert.Equal(antes + 1, Trabajos())
+        End Using
+    End Sub
+
+    ' The jobs the default printer has completed.
+    Private Shared Function Trabajos() As Integer
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
     ' Types a value in a cell of the lines as the user does: enters the cell, types, moves on.
     Private Shared Sub Escribir(f As Form, g As StrControles.StrGrid, columna As Integer, valor As String)
         Dim d = g.StrGr
