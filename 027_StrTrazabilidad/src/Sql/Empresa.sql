@@ -500,6 +500,7 @@ CREATE TABLE ELEM_RECEPCION (
     OtOrigen varchar(20),
     SeriePrDestino varchar(20),
     TaraOrigen decimal(18,4),
+    FechaCadCong datetime,
     UsuCrea varchar(20),
     PRIMARY KEY (ID)
 );

@@ -1,0 +1,26 @@
+' The reader screen (FrmOpLector): codes typed in TId and ended with Enter, as the reader sends them.
+Public Class LectorTests
+
+    <Fact>
+    Public Sub TrasElCodigoEcUnIdLeidoPasaACongelado()
+        Using b As New Base
+            b.Sql("DELETE FROM ELEM_RECEPCION")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_CORTO, COD_ARTICULO, PESO_BRUTO, TARA, ESTADO, FECHA_PROD, TipoRegistro, NumCajas, TaraCajas) VALUES ('2612150010001', '0001', 'A1', 10, 1, 'F', GETDATE(), 'CJ', 1, 1)")
+            Dim lista As New List(Of String)
+            b.Dialogos.Acciones("FrmOpLector") = Sub(f)
+                                                     Dim t = CType(Base.Ctl(f, "TId"), Control)
+                                                     For Each codigo In {"EC", "2612150010001"}
+                                                         t.Text = codigo
+                                                         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(t, {New KeyEventArgs(Keys.Enter)})
+                                                     Next
+                                                     lista.AddRange(CType(Base.Ctl(f, "LId"), ListBox).Items.Cast(Of Object).Select(Function(o) o.ToString))
+                                                     Base.Llamar(f, "BCerrar_Click", Nothing, EventArgs.Empty)
+                                                 End Sub
+            Assert.True(b.Core.Empresa.Docs.AlbV.WinPantallaExpedicionLector())
+            Assert.Empty(b.Dialogos.Vistos)
+            Assert.Equal("C", b.Valor("SELECT ESTADO FROM ELEM_RECEPCION WHERE ID='2612150010001'"))
+            Assert.Contains(lista, Function(s) s.Contains("OK-2612150010001"))
+        End Using
+    End Sub
+
+End Class
