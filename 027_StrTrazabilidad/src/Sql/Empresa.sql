@@ -4366,7 +4366,8 @@ CREATE TABLE UT_ProcesoArchivosVar (
     PRIMARY KEY (Proceso, Variable)
 );
 
--- Sistema.sql holds the same table: where one database takes both scripts (024 ValroLio), one copy.
+-- UT_ReglasGrid, T_Monedas and S_Perfiles stand in Sistema.sql too: where one database takes both
+-- scripts (024 ValroLio: Empresa.sql, then Sistema.sql), the later copy replaces the earlier.
 DROP TABLE IF EXISTS UT_ReglasGrid;
 CREATE TABLE UT_ReglasGrid (
     Regla varchar(50),
@@ -4620,6 +4621,7 @@ CREATE TABLE CFG_Deposito (
 );
 
 -- The currencies as the company reads them (028: __Sistema.__Monedas on the company database).
+DROP TABLE IF EXISTS T_Monedas;
 CREATE TABLE T_Monedas (
     Moneda varchar(5) NOT NULL,
     Nombre varchar(50),
@@ -4679,6 +4681,7 @@ CREATE TABLE D_Corresp_Iva (
 );
 
 -- The user profiles as FrmOperaciones reads them (028: __Sistema.__Perfiles on the company database).
+DROP TABLE IF EXISTS S_Perfiles;
 CREATE TABLE S_Perfiles (
     Perfil varchar(20) NOT NULL,
     Descripcion varchar(50),

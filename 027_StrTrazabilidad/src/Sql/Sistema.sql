@@ -198,6 +198,7 @@ CREATE TABLE S_ParametrosRama (
     IdPadre int
 );
 
+DROP TABLE IF EXISTS S_Perfiles;
 CREATE TABLE S_Perfiles (
     Perfil varchar(20) NOT NULL,
     Descripcion varchar(50),
@@ -567,6 +568,7 @@ CREATE TABLE T_Modulos (
     Observacion text
 );
 
+DROP TABLE IF EXISTS T_Monedas;
 CREATE TABLE T_Monedas (
     Moneda varchar(5) NOT NULL,
     Nombre varchar(50),
@@ -698,6 +700,7 @@ CREATE TABLE S_PermisosEntidades (
     Observaciones text
 );
 
+DROP TABLE IF EXISTS UT_ReglasGrid;
 CREATE TABLE UT_ReglasGrid (
     Regla varchar(50),
     columna varchar(50),
