@@ -51,11 +51,12 @@ Public Class Plc
     ''' <summary>The answer to one request line.</summary>
     Public Function Responder(ByVal Linea As String) As String
         Dim p = Linea.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+        If p.Length < 4 Then Return "ERR petición no válida: " & Linea
         Dim n(p.Length - 2) As Integer
         For i = 1 To p.Length - 1
             If Not Integer.TryParse(p(i), n(i - 1)) Then Return "ERR número no válido: " & p(i)
         Next
-        If p.Length < 4 OrElse n(0) < 0 OrElse n(1) < 0 OrElse n(1) > 65531 Then Return "ERR petición no válida: " & Linea
+        If n(0) < 0 OrElse n(1) < 0 OrElse n(1) > 65531 Then Return "ERR petición no válida: " & Linea
         If Not _Bloques.ContainsKey(n(0)) Then _Bloques(n(0)) = New Byte(65535) {}
         Dim Bloque = _Bloques(n(0))
         Select Case p(0).ToUpperInvariant() & p.Length
