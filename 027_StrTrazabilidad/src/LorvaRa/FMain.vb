@@ -19,7 +19,7 @@ Partial Public Class FMain
         Catch ex As Exception : Util.MostrarError(ex) : End Try
     End Sub
 
-    Private Sub ListaDeElementosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Rol.Click, TSB_Rol.Click
+    Private Sub ListaDeElementosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Rol.Click, TSB_Rol.Click, ListaDeElementosToolStripMenuItem.Click
         Doc.Elementos.PantallaLista(Me, FElementosLista.tiposRegistros.Todos)
     End Sub
 
@@ -28,7 +28,7 @@ Partial Public Class FMain
         Doc.Fra.PantallaLista(True, Me)
     End Sub
 
-    Private Sub AcercaDeLorvaRaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AcercaDeLorvaRaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcercaDeStrTrazabilidadToolStripMenuItem.Click
         Info.PantallaAcercaDe()
     End Sub
 
@@ -83,7 +83,7 @@ Partial Public Class FMain
         ClControlTiempos.IniciarPantalla(Me)
     End Sub
 
-    Private Sub DefiniciónDeProcesosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DefiniciónDeProcesosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransformacionProcesos.Click
         Operaciones.kk_Procesos.Iniciar(Me)
     End Sub
 
@@ -375,7 +375,7 @@ Partial Public Class FMain
         Catch ex As Exception : Util.MostrarError(ex) : End Try
     End Function
 
-    Private Sub RaP_Compras_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RaP_MatanzaPorcino.CheckedChanged, RaP_Ventas.CheckedChanged, RaP_Compras.CheckedChanged, RaP_Transformacion.CheckedChanged, RaP_Almacen.CheckedChanged
+    Private Sub RaP_Compras_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RaP_MatanzaPorcino.CheckedChanged, RaP_Ventas.CheckedChanged, RaP_Compras.CheckedChanged, RaP_Transformacion.CheckedChanged, RaP_Almacen.CheckedChanged, RaP_Deposito.CheckedChanged
         ActivarBarra()
     End Sub
 

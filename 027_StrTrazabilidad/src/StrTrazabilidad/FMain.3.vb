@@ -7,7 +7,7 @@ Namespace LorvaRa
 Partial Public Class FMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub AlmacenConTrazabilidadMenu_Click(sender As Object, e As EventArgs) Handles AlmacenButton.Click
+    Private Sub AlmacenConTrazabilidadMenu_Click(sender As Object, e As EventArgs) Handles AlmacenButton.Click, AlmacenConTrazabilidadMenu.Click
         StrT.Datos.Almacen.PantallaLista(Me, "")
     End Sub
 
@@ -15,7 +15,7 @@ Partial Public Class FMain
         StrT.Doc.PedC.PantallaLista(Me, "")
     End Sub
 
-    Private Sub ListaDeAlbaranesDeCompraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasAlbLista.Click
+    Private Sub ListaDeAlbaranesDeCompraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasAlbLista.Click, ListaDeAlbaranesDeCompraToolStripMenuItem.Click
         StrT.Doc.AlbC.PantallaLista(Me, "A", "")
     End Sub
 
@@ -39,7 +39,7 @@ Partial Public Class FMain
         StrT.Doc.PedV.PantallaLista(Me, "")
     End Sub
 
-    Private Sub VentasListaDeArticulosAPrepararMenuItem_Click(sender As Object, e As EventArgs) Handles VentasPedResumen.Click
+    Private Sub VentasListaDeArticulosAPrepararMenuItem_Click(sender As Object, e As EventArgs) Handles VentasPedResumen.Click, VentasListaDeArticulosAPrepararMenuItem.Click
         StrT.Doc.PedV.PantallaArticulosAPreparar(Me)
     End Sub
 
@@ -51,7 +51,7 @@ Partial Public Class FMain
         StrT.Doc.Elementos.PantallaLista(Me, FElementosLista.tiposRegistros.Vendido, "", False, "", "", "", "", "", "", "", "", "", "", "", 0, "", "", "", "", 0, 0, "", "", "")
     End Sub
 
-    Private Sub ListaDeAlbaranesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VentasAlbLista.Click
+    Private Sub ListaDeAlbaranesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VentasAlbLista.Click, ListaDeAlbaranesToolStripMenuItem.Click
         Try
             ' Errors from opening the list are reported to the user instead of reaching the menu.
             StrT.Doc.AlbV.MostrarLista(True, Me, "", "", "", "")
@@ -284,7 +284,7 @@ Partial Public Class FMain
         StrT.Datos.Envases.Devoluciones()
     End Sub
 
-    Private Sub TSB_MatanzaPorcinoResumen_Click(sender As Object, e As EventArgs) Handles MatPResumenMatanzaMenuItem.Click
+    Private Sub TSB_MatanzaPorcinoResumen_Click(sender As Object, e As EventArgs) Handles MatPResumenMatanzaMenuItem.Click, TSB_MatanzaPorcinoResumen.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' With MatP_Reiniciar on, the summary opens in a new process of this same executable
             ' rather than in this window. The process gets the current user, the workstation and
@@ -316,7 +316,7 @@ Partial Public Class FMain
         StrT.Doc.Depo.PantallaDefinirTiposMovimientos()
     End Sub
 
-    Private Sub DepoPaisesToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DepoPaisesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DepoPaisesMenuItem.Click
         _ST.Core.Empresa.Paises.WinPantallaMaestro(Nothing, "")
     End Sub
 
@@ -386,7 +386,7 @@ Partial Public Class FMain
         ClNexus.GenerarAsientosDesdeExcel()
     End Sub
 
-    Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles MatPLiquidacionesMenuItem.Click
+    Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles MatPLiquidacionesMenuItem.Click, ToolStripButton3.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' Same relaunch rule as the pork summary, only with the LIQUIDACIONES target.
             Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:LIQUIDACIONES")
@@ -460,7 +460,7 @@ Partial Public Class FMain
         CalriRia.__Core.__Utilidades.__W_www_Explorar("https://descargas.example/")
     End Sub
 
-    Private Sub TSB_Planificacion_Click(sender As Object, e As EventArgs) Handles MatPPlanificacionMenuItem.Click
+    Private Sub TSB_Planificacion_Click(sender As Object, e As EventArgs) Handles MatPPlanificacionMenuItem.Click, TSB_Planificacion.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' Same relaunch rule, with the PLANIFICACION target.
             Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:PLANIFICACION")
@@ -490,7 +490,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub TsbMatanzaPorcinoPartidas_Click(sender As Object, e As EventArgs) Handles MatPPartidasMenuItem.Click
+    Private Sub TsbMatanzaPorcinoPartidas_Click(sender As Object, e As EventArgs) Handles MatPPartidasMenuItem.Click, TsbMatanzaPorcinoPartidas.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' Same relaunch rule, with the PARTIDAS target.
             Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:PARTIDAS")

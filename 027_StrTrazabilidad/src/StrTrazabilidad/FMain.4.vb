@@ -129,7 +129,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub TSB_MatanzaClasificacion_Click(sender As Object, e As EventArgs) Handles MatPClasificacionMenuItem.Click
+    Private Sub TSB_MatanzaClasificacion_Click(sender As Object, e As EventArgs) Handles MatPClasificacionMenuItem.Click, TSB_MatanzaClasificacion.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' When MatP_Reiniciar is set, classification runs in a new instance of this same
             ' executable. That instance gets the user, the station and an INICIAR command on its
@@ -620,7 +620,7 @@ Partial Public Class FMain
         DefinirDatos("TB_SECTORES", "", "")
     End Sub
 
-    Private Sub DespiecesMenuItem_Click(sender As Object, e As EventArgs) Handles DespiecesMenuItem.Click
+    Private Sub DespiecesMenuItem_Click(sender As Object, e As EventArgs) Handles DespiecesMenuItem.Click, DespieceMenuItem.Click
         StrT.Datos.Articulos.Despieces.PantallaDefinir(Me, False)
     End Sub
 
