@@ -1533,7 +1533,8 @@ CREATE TABLE TbControlTiempos (
 
 CREATE TABLE TbControlTiemposOperaciones (
     tarea varchar(50),
-    DESCRIPCION varchar(100)
+    DESCRIPCION varchar(100),
+    Orden int
 );
 
 CREATE TABLE TbDesgloseObs (
@@ -4379,6 +4380,18 @@ CREATE TABLE UT_ReglasGrid (
     TipoLista varchar(20),
     CodLista varchar(20),
     Equipo varchar(50)
+);
+
+CREATE TABLE UT_Vinculos (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Documento varchar(25),
+    Numero varchar(30),
+    Ruta text,
+    Tipo varchar(20),
+    Nombre varchar(50),
+    FechaCaducidad datetime,
+    FechaAnulacion datetime,
+    Orden int
 );
 
 CREATE TABLE ZA_COLUMNAS (

@@ -44,6 +44,7 @@ Partial Class FAlbCLista
 
     Private Sub FAlbCLista_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
+            _TablaC = "TB_ALBC_CAB" : _TablaL = "TB_ALBC_LIN" : _TablaR = "TB_ALBC_RES"
             '===FORMATO DE LOS CONTROLES
             SW.Form.Control.Text.EventoUsarFlechaParaFecha(TFecha_0)
             SW.Form.Control.Text.EventoUsarFlechaParaFecha(TFecha_1)

@@ -75,8 +75,9 @@ Namespace StrTrazabilidad
                         Dim p = TParametro.Text, v = ""
                         If p = "" AndAlso Not SW.Util.StrInputBox("Parámetro", p) Then Return False
                         If Not SW.Util.StrInputBox("Valor de " & p, v, False, False, "", True) Then Return False
-                        Dim n = EjecutarParam(Db, "UPDATE TB_CONFIG SET Valor=@p1 WHERE Parametro=@p0 AND Perfil IS NULL AND Usuario IS NULL AND Puesto IS NULL", p, v)
-                        If n = 0 Then EjecutarParam(Db, "INSERT INTO TB_CONFIG (Parametro,Valor) VALUES (@p0,@p1)", p, v)
+                        ' "*": for every profile, user and workstation, as ParametroConfiguracion reads it.
+                        Dim n = EjecutarParam(Db, "UPDATE TB_CONFIG SET Valor=@p1 WHERE Parametro=@p0 AND Perfil='*' AND Usuario='*' AND Puesto='*'", p, v)
+                        If n = 0 Then EjecutarParam(Db, "INSERT INTO TB_CONFIG (Parametro,Valor,Perfil,Usuario,Puesto) VALUES (@p0,@p1,'*','*','*')", p, v)
                         Return True
                     End Function
         End Sub

@@ -1,0 +1,218 @@
+''' <summary>
+''' Session, company and administration (area A) and tasks, messages and utilities (area S) as
+''' FMain's own menu items run them: change of user, connection and company, users, parameters,
+''' tasks, internal messages, the task scheduler and the check-digit calculators; then the start
+''' options that IniciarPrograma ignores and the purchase list an INICIAR: option opens.
+''' </summary>
+Public Class MenuTests
+
+    ' The sign-in window answered as a user does.
+    Private Shared Sub Entrar(w As Form, usuario As String, clave As String)
+        Base027.Ctl(w, "TUsuario").Text = usuario
+        Base027.Ctl(w, "TPassWord").Text = clave
+        Base027.Clic(Base027.Ctl(w, "BEntrar"))
+    End Sub
+
+    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n In Todos(h) : Yield n : Next
+        Next
+    End Function
+
+    ' An input box (VB's InputBox or SW's XF_Inputbox) answered with a text.
+    Private Shared Sub Responder(w As Form, texto As String)
+        Todos(w).OfType(Of TextBox).First.Text = texto
+        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
+    End Sub
+
+    Private Shared Function Pie(f As Form, panel As String) As String
+        Return DirectCast(Base027.Ctl(f, panel), StatusBarPanel).Text
+    End Function
+
+    <Fact>
+    Public Sub CambiarUsuario_LaContrasenaMalaSeRechaza_YLaBuenaVuelveALaEmpresa()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Dim ventanas = 0
+            b.Dialogos.Acciones("FrmUsuarioPassword") = Sub(w)
+                                                            ventanas += 1
+                                                            b.Dialogos.Acciones("FrmUsuarioPassword") = Sub(w2)
+                                                                                                            ventanas += 1
+                                                                                                            Entrar(w2, "ADMIN", "admin")
+                                                                                                        End Sub
+                                                            Entrar(w, "ADMIN", "malo")
+                                                        End Sub
+            Base027.Clic(Base027.Ctl(f, "CambiarUsuarioMenuItem"))
+            ' The wrong password brings the sign-in window back.
+            Assert.Equal(2, ventanas)
+            Assert.True(b.ST.Core.Identificacion.Usuario.Autenticado)
+            Assert.Equal("ADMIN", Pie(f, "SBP_Usuario"))
+            Assert.Equal("EMP1", Pie(f, "SBP_Info"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SeleccionarConexionYEmpresa_ConectaLaElegida_YCancelarNoCambiaNada()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Dim antes = b.ST.Core
+            ' Cancelled: the same connection and company stay.
+            Base027.Clic(Base027.Ctl(f, "SeleccionarBaseDeDatosToolStripMenuItem"))
+            Base027.Clic(Base027.Ctl(f, "SeleccionarEmpresaMenuItem"))
+            Assert.Same(antes, b.ST.Core)
+
+            b.Dialogos.Acciones("FConexionSeleccionar") = Sub(w)
+                                                              DirectCast(Base027.Ctl(w, "LV"), ListView).Items(0).Selected = True
+                                                              b.Dialogos.Acciones("FrmUsuarioPassword") = Sub(w2) Entrar(w2, "ADMIN", "admin")
+                                                              b.Dialogos.Acciones("FEmpresaSeleccionar") = Sub(w3) Base027.Llamar(w3, "Aceptar")
+                                                              Base027.Llamar(w, "PulsarAceptar")
+                                                          End Sub
+            Base027.Clic(Base027.Ctl(f, "SeleccionarBaseDeDatosToolStripMenuItem"))
+            Assert.NotSame(antes, b.ST.Core)
+            Assert.Equal(0, b.ST.ConexionActual)
+            Assert.Equal("EMP1", b.ST.Core.Sistema.Empresa.Codigo)
+
+            b.Dialogos.Acciones("FEmpresaSeleccionar") = Sub(w) Base027.Llamar(w, "Aceptar")
+            Base027.Clic(Base027.Ctl(f, "SeleccionarEmpresaMenuItem"))
+            Assert.Equal("EMP1", Pie(f, "SBP_Info"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Usuarios_NuevoConPerfil_EntraConSuContrasena()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(f, "MantenimientoDeUsuariosToolStripMenuItem"))
+            Dim u = Base027.Abierto("FUsuarios")
+            b.Dialogos.Acciones("FEdRegistro") = Sub(w)
+                                                     Dim cajas = DirectCast(Base027.Ctl(w, "_cajas"), Dictionary(Of String, Control))
+                                                     cajas("Usuario").Text = "OPER1"
+                                                     cajas("Password").Text = "clave1"
+                                                     cajas("Perfil").Text = "ADMIN"
+                                                     cajas("Descripcion").Text = "Operario de báscula"
+                                                     Base027.Clic(Base027.Ctl(w, "BAceptar"))
+                                                 End Sub
+            Base027.Clic(Base027.Ctl(u, "TSB_Nuevo"))
+            Assert.Equal("ADMIN", SL.__DB.__A_Texto(b.ST.DbComunes.DimeValorCampo("SELECT Perfil FROM S_Usuarios WHERE Usuario='OPER1'")))
+
+            ' The program's sign-in, as the user just made.
+            Dim dbS As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Sistema", "Sistema")
+            Assert.True(dbS.Conectar())
+            b.Dialogos.Acciones("FrmUsuarioPassword") = Sub(w) Entrar(w, "OPER1", "clave1")
+            Dim ident = CalriRia.__Core.__IdentificacionStrTrazabilidad(dbS, "")
+            Assert.True(ident.Usuario.Autenticado)
+            Assert.Equal("OPER1", ident.Usuario.Codigo)
+            Assert.Equal("ADMIN", ident.Perfil)
+            ' Another's password is refused.
+            Assert.False(ident.Autenticar("OPER1", "admin"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Parametrizacion_GrabaUnValor_YSeLeeDeNuevoTrasCambiarlo()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            For Each valor In {"42", "43"}
+                b.Dialogos.Acciones("FParametros") = Sub(w)
+                                                         DirectCast(Base027.Ctl(w, "TParametro"), TextBox).Text = "PruebaAdm"
+                                                         b.Dialogos.Acciones("XF_Inputbox") = Sub(i) Responder(i, valor)
+                                                         Base027.Clic(Todos(w).First(Function(c) c.Text = "Nuevo"))
+                                                         w.Close()
+                                                     End Sub
+                Base027.Clic(Base027.Ctl(f, "ParametrizacionMenuItem"))
+                ' The second value updates the row; the dialog's close clears the cache of values.
+                Assert.Equal(valor, b.ST.Core.ParametroConfiguracion("PruebaAdm"))
+            Next
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM TB_CONFIG WHERE Parametro='PruebaAdm'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tareas_NuevaTareaParaUnUsuario_QuedaEnLaLista()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(f, "TareasToolStripMenuItem"))
+            Dim t = Base027.Abierto("FTareas")
+            For Each tarea In {"Limpieza cámara 2", "Revisar báscula 1"}
+                b.Dialogos.Acciones("FTarea") = Sub(w)
+                                                    Base027.Ctl(w, "TTarea").Text = tarea
+                                                    Base027.Ctl(w, "TDescripcion").Text = "Antes del turno de tarde"
+                                                    Base027.Ctl(w, "TPara").Text = "ADMIN"
+                                                    Base027.Clic(Base027.Ctl(w, "BAceptar"))
+                                                End Sub
+                Base027.Clic(Base027.Ctl(t, "BNuevo"))
+            Next
+            ' Each new task takes the highest id plus one.
+            Assert.Equal("Limpieza cámara 2", b.Valor("SELECT TAREA FROM TbTareas WHERE ID=1"))
+            Assert.Equal("Revisar báscula 1", b.Valor("SELECT TAREA FROM TbTareas WHERE ID=2"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Mensajes_NuevoMensajeAvisaQueNoSeEnvia_YVerAbreLaLista()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            b.Dialogos.Acciones("FMensaje") = Sub(w)
+                                                  Base027.Ctl(w, "TPara").Text = "OPER1"
+                                                  Base027.Ctl(w, "TAsunto").Text = "Báscula 2"
+                                                  Base027.Clic(Base027.Ctl(w, "TSB_Enviar"))
+                                                  w.Close()
+                                              End Sub
+            Base027.Clic(Base027.Ctl(f, "BMensajeNuevo"))
+            ' Sending was never written in the program: it says so.
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("En desarrollo"))
+            Base027.Clic(Base027.Ctl(f, "BMensajeVer"))
+            Assert.NotNull(Base027.Abierto("FMensajes"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Temporizador_TareaSql_CorreCadaCiclo_YLaDeCeroCiclosNo()
+        Using b As New Base027
+            b.Sql("INSERT INTO TbTemporizadorTareas (tarea,DESCRIPCION,Ciclos) VALUES ('SQL:INSERT INTO TB_CONFIG (Parametro,Valor) VALUES (''TemporizadorPrueba'',''1'')','Prueba',1)")
+            b.Sql("INSERT INTO TbTemporizadorTareas (tarea,DESCRIPCION,Ciclos) VALUES ('SQL:DELETE FROM TB_DELEGACIONES','Nunca',0)")
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(f, "TemporizadorToolStripMenuItem"))
+            Dim tm = Base027.Abierto("FTemporizador")
+            DirectCast(Base027.Ctl(tm, "RaIniciar"), RadioButton).Checked = True
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("INICIADO: 1 tareas"))
+            Base027.Llamar(tm, "Timer1_Tick", Nothing, EventArgs.Empty)
+            DirectCast(Base027.Ctl(tm, "RaDetener"), RadioButton).Checked = True
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM TB_CONFIG WHERE Parametro='TemporizadorPrueba'"))
+            Assert.Equal("1", Base027.Ctl(tm, "LCiclos").Text)
+            Assert.NotEqual("0", b.Valor("SELECT COUNT(*) FROM TB_DELEGACIONES"))
+            tm.Close()
+            b.Sql("DELETE FROM TbTemporizadorTareas")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Calculadoras_DigitoEanYLetraNif_YCodigoNoValido()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            For Each caso In {({"842100000001", "CálculoDeDígitoDeControlDeCódigosEANToolStripMenuItem", "Código: 8421000000012"}),
+                              ({"84A1", "CálculoDeDígitoDeControlDeCódigosEANToolStripMenuItem", "Código no válido: 84A1"}),
+                              ({"12345678", "CálculoDeLetraDeNIFToolStripMenuItem", "Letra / dígito de control: Z"})}
+                b.Dialogos.Acciones("Form") = Sub(w) Responder(w, caso(0))
+                Base027.Clic(Base027.Ctl(f, caso(1)))
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains(caso(2)))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Opciones_DesconocidasSeIgnoran_YLaListaDePedidosDeCompraAbre()
+        Using b As New Base027
+            Dim vistos = b.Dialogos.Vistos.Count
+            ' An unknown option, the typo 028 sends and a bare prefix open nothing and return.
+            Assert.True(LorvaRa.ModInicio.IniciarPrograma({"INICIAR:NO_EXISTE", "INCIAR:TARIFAS:LISTA:T1", "INICIAR:", Nothing}))
+            ' Only the FechaLimite warning was shown.
+            Assert.Equal(vistos + 1, b.Dialogos.Vistos.Count)
+            ' INICIAR:PEDC:LISTA's screen reads the purchase tables it names.
+            StrTrazabilidad.StrT.Doc.PedC.PantallaLista(Nothing)
+            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("no such table"))
+        End Using
+    End Sub
+
+End Class
