@@ -211,7 +211,7 @@ Public Class MenuTests
             Assert.Equal(vistos + 1, b.Dialogos.Vistos.Count)
             ' INICIAR:PEDC:LISTA's screen reads the purchase tables it names.
             StrTrazabilidad.StrT.Doc.PedC.PantallaLista(Nothing)
-            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("no such table"))
+            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("no such"))
         End Using
     End Sub
 

@@ -1611,6 +1611,16 @@ CREATE TABLE TB_ACABADOS (
 
 CREATE TABLE TB_ALBC_CAB (
     COD_PEDIDO varchar(22) NOT NULL,
+    FECHA_PEDIDO datetime,
+    PreciosOK bit,
+    Base decimal(18,4),
+    Iva decimal(18,4),
+    Irpf decimal(18,4),
+    Total decimal(18,4),
+    FIRMAS_VALIDAS text,
+    FIRMAS_PTES_FRA text,
+    TRANSPORTE varchar(50),
+    DEL_ENTR varchar(50),
     UsuarioCrea varchar(20),
     FechaCrea datetime,
     Modificado_Por varchar(20),
@@ -1715,6 +1725,12 @@ CREATE TABLE TB_ALBC_DET (
 
 CREATE TABLE TB_ALBC_LIN (
     COD_PEDIDO varchar(20) NOT NULL,
+    Base decimal(18,4),
+    Iva decimal(18,4),
+    Irpf decimal(18,4),
+    Total decimal(18,4),
+    Precio decimal(18,4),
+    Envase varchar(20),
     NUM_LINEA int NOT NULL,
     UD_REAL decimal(18,4),
     KG_REAL decimal(18,4),
