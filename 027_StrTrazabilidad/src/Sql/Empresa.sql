@@ -447,6 +447,7 @@ CREATE TABLE ELEM_RECEPCION (
     PROVEEDOR varchar(50),
     PRECIO_ALMACEN decimal(18,4),
     LoteDestino varchar(30),
+    Lote2Destino varchar(30),
     Fecha_Escaner datetime,
     Crotal_Propio varchar(50),
     Tipo_Or varchar(20),
