@@ -36,4 +36,16 @@ Public Class InicioTests
         Assert.Equal("", StrTrazabilidad.__StrTrazabilidad.__CadenaConexionSql("(local)", "", "", ""))
     End Sub
 
+    <Fact>
+    Public Sub SinOpciones_AbreFMainConLaSesionEnLaBarra()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Assert.Equal("EMP1", f.SBP_Info.Text)
+            Assert.Equal("ADMIN", f.SBP_Usuario.Text)
+            Assert.Equal("001", f.SBP_Puesto.Text)
+            ' The FechaLimite check stays in force: the shipped data has no value for it.
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Parámetros incompletos FL"))
+        End Using
+    End Sub
+
 End Class

@@ -23,7 +23,7 @@ Public Class CerradorDialogos
 
     Private Sub Cerrar(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If Not f.Modal OrElse _enCurso.Contains(f) Then Continue For
+            If Not f.Modal OrElse Not f.IsHandleCreated OrElse _enCurso.Contains(f) Then Continue For
             Dim accion As Action(Of Form) = Nothing
             If Acciones.TryGetValue(f.GetType.Name, accion) Then
                 Acciones.Remove(f.GetType.Name)

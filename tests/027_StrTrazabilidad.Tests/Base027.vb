@@ -1,0 +1,122 @@
+Imports System.IO
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' The program as its start leaves it, made once for the tests of 027: the system and company
+''' databases from 027's shipped scripts on the SQL Server stand-in, then _ST built as Main builds it
+''' (slot 0 of the .config, the sign-in window answered ADMIN / admin, the default company EMP1), on
+''' workstation 001 with the devices the data gives it. Modal windows are closed, or answered as
+''' a test says, by Dialogos.
+''' </summary>
+Public Class Base027
+    Implements IDisposable
+
+    Private Shared _iniciado As Boolean
+    Public ReadOnly Dialogos As New CerradorDialogos
+    Private ReadOnly _formularios As New List(Of Form)
+
+    Public Sub New()
+        SW.Util.lanzarExcepcion = True
+        Dim bin = AppDomain.CurrentDomain.BaseDirectory
+        Environment.CurrentDirectory = bin
+        If Not _iniciado Then
+            Dim sql = Path.GetFullPath(Path.Combine(bin, "..", "..", "..", "..", "027_StrTrazabilidad", "src", "Sql"))
+            Crear(sql, "Sistema", "Sistema.sql", "Sistema.Datos.sql")
+            Crear(sql, "Empresa1", "Empresa.sql", "Empresa.Datos.sql")
+            Directory.CreateDirectory(Path.Combine(bin, "Images"))
+            Dialogos.Acciones("FrmUsuarioPassword") = Sub(f) Entrar(f, "ADMIN", "admin")
+            StrTrazabilidad.ModGlobal._ST = New StrTrazabilidad.__StrTrazabilidad(True)
+            _iniciado = True
+        End If
+        ST.Core.Puesto = "001"
+    End Sub
+
+    Public ReadOnly Property ST As StrTrazabilidad.__StrTrazabilidad
+        Get
+            Return StrTrazabilidad.ModGlobal._ST
+        End Get
+    End Property
+
+    Public Shared Sub Crear(carpeta As String, nombre As String, ParamArray scripts() As String)
+        File.Delete(Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), nombre & ".db"))
+        Dim db As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=" & nombre, nombre)
+        For Each archivo In scripts
+            For Each s In Regex.Split(File.ReadAllText(Path.Combine(carpeta, archivo)), ";[ \t]*\r?\n")
+                s = Regex.Replace(s, "^\s*--.*$", "", RegexOptions.Multiline).Trim
+                If s <> "" Then db.EjecutarSql(s, False)
+            Next
+        Next
+        db.Conexion.Close()
+    End Sub
+
+    Public Function Valor(s As String) As String
+        Return SL.__DB.__A_Texto(ST.Core.dbE.DimeValorCampo(s))
+    End Function
+
+    Public Sub Sql(s As String)
+        ST.Core.dbE.EjecutarSql(s, False)
+    End Sub
+
+    ' The sign-in window (FrmUsuarioPassword) filled and entered as the user does.
+    Public Shared Sub Entrar(f As Form, usuario As String, password As String)
+        DirectCast(Ctl(f, "TUsuario"), Control).Text = usuario
+        DirectCast(Ctl(f, "TPassWord"), Control).Text = password
+        Clic(Ctl(f, "BEntrar"))
+    End Sub
+
+    ' A control or item of a form by its name (the designer's Friend fields).
+    Public Shared Function Ctl(f As Object, nombre As String) As Object
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim p = f.GetType().GetProperty(nombre, bf)
+        If p IsNot Nothing Then Return p.GetValue(f)
+        Return f.GetType().GetField(nombre, bf).GetValue(f)
+    End Function
+
+    ' Clicks a control as the mouse does (its Click event), or a menu item.
+    Public Shared Sub Clic(c As Object)
+        If TypeOf c Is ToolStripItem Then
+            DirectCast(c, ToolStripItem).PerformClick()
+        Else
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        End If
+        Pausa(50)
+    End Sub
+
+    ' Calls a private method of a form, as its own buttons do.
+    Public Shared Function Llamar(f As Object, nombre As String, ParamArray args() As Object) As Object
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Return f.GetType().GetMethod(nombre, bf).Invoke(f, args)
+    End Function
+
+    ' Shows a form as the program does without a parent, and disposes it with the test.
+    Public Function Mostrar(Of T As Form)(f As T) As T
+        _formularios.Add(f)
+        f.Show()
+        Pausa()
+        Return f
+    End Function
+
+    ' The open window of a type, shown by what a test clicked.
+    Public Shared Function Abierto(nombreTipo As String) As Form
+        Return Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType.Name = nombreTipo)
+    End Function
+
+    Public Shared Sub Pausa(Optional ms As Integer = 300)
+        Dim fin = Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Now < fin
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dialogos.Dispose()
+        For Each f In _formularios
+            Try
+                f.Dispose()
+            Catch
+            End Try
+        Next
+    End Sub
+
+End Class
