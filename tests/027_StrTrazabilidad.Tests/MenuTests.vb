@@ -202,6 +202,20 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub VentasListaDePedidos_AbreLaListaDePedidos()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(f, "VentasListaDePedidosMenuItem"))
+            Dim l = Base027.Abierto("FAlbVLista")
+            Assert.Same(f, l.MdiParent)
+            ' Orders, not delivery notes; a second click brings the same window forward.
+            Assert.False(CBool(Base027.Ctl(l, "_VerAlbaranes")))
+            Base027.Clic(Base027.Ctl(f, "VentasListaDePedidosMenuItem"))
+            Assert.Single(f.MdiChildren, Function(h) h.GetType.Name = "FAlbVLista")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Opciones_DesconocidasSeIgnoran_YLaListaDePedidosDeCompraAbre()
         Using b As New Base027
             Dim vistos = b.Dialogos.Vistos.Count
