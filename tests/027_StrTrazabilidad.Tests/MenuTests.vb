@@ -216,6 +216,25 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub Administrador_CadaOpcionAbreSuPantalla()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            For Each item In {"BasculasToolStripMenuItem", "EtiquetadorasToolStripMenuItem", "TiposDeBásculasToolStripMenuItem",
+                              "TiposDeEtiquetadorasToolStripMenuItem", "IniciarStrGeneradorArchivosMenu", "DefinicionDeTraspasosToolStripMenuItem",
+                              "DefinicionExportacionArchivosTextoMenu", "InsertarRegistrosPegandoDesdeExcelToolStripMenuItem",
+                              "ConexionPropiedadesMenuItem", "AcercaDeStrTrazabilidadToolStripMenuItem", "AlmacenConTrazabilidadMenu"}
+                Dim antes = b.Dialogos.Vistos.Count
+                Base027.Clic(Base027.Ctl(f, item))
+                Base027.Pausa()
+                ' A modal window (closed and kept in Vistos) or a child of FMain opened.
+                Assert.True(b.Dialogos.Vistos.Count > antes OrElse f.MdiChildren.Length > 0, item)
+                For Each h In f.MdiChildren : h.Close() : Next
+            Next
+            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("Exception"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Opciones_DesconocidasSeIgnoran_YLaListaDePedidosDeCompraAbre()
         Using b As New Base027
             Dim vistos = b.Dialogos.Vistos.Count

@@ -596,6 +596,8 @@ namespace DevExpress.XtraBars
             ToolStrip strip = bar == mainMenu ? new MenuStrip() : bar == statusBar ? new StatusStrip { SizingGrip = false } : new ToolStrip { GripStyle = ToolStripGripStyle.Hidden };
             strip.Text = bar.Text; strip.Name = bar.BarName; strip.Visible = bar.Visible; strip.Stretch = true; strip.CanOverflow = true;
             strip.TabStop = false;
+            // A bar menu is not merged into the menu of an MDI parent made of WinForms menus.
+            strip.AllowMerge = false;
             if (bar == statusBar) strip.LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow;
             if (bar.OptionsBar.MultiLine && bar != statusBar) strip.LayoutStyle = ToolStripLayoutStyle.Flow;
             bar.ItemLinks.FillStrip(strip.Items, bar == mainMenu);
