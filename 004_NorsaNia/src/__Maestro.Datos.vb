@@ -208,7 +208,7 @@ Partial Public Class __Maestro
     End Function
 
     Public Function DimeNombre(codigo As String) As String
-        If CampoNombre = "" Then Return ""
+        If CampoNombre = "" OrElse String.IsNullOrEmpty(codigo) Then Return ""
         Return ValorCampo_s(codigo, CampoNombre, False)
     End Function
 
