@@ -230,6 +230,10 @@ Public Class MenuTests
                 Assert.True(b.Dialogos.Vistos.Count > antes OrElse f.MdiChildren.Length > 0, item)
                 For Each h In f.MdiChildren : h.Close() : Next
             Next
+            ' Ventas › Albaranes › Packing-list: the elements of the order asked for.
+            b.Dialogos.Acciones("XF_Inputbox") = Sub(i) Responder(i, "P001")
+            Base027.Clic(Base027.Ctl(f, "AlbVPackingMenuItem"))
+            Assert.NotNull(Base027.Abierto("FElementosLista"))
             Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("Exception"))
         End Using
     End Sub

@@ -119,6 +119,12 @@ Namespace LorvaRa
             ClNexus.GenerarAsientosDesdeExcel()
         End Sub
 
+        ''' <summary>The packing list of a sales order, asked for as the lists that hold one pass it.</summary>
+        Private Sub AlbVPackingMenuItem_Click(sender As Object, e As EventArgs) Handles AlbVPackingMenuItem.Click
+            Dim CodPedido As String = ""
+            If SW.Util.StrInputBox("Código de pedido de venta", CodPedido) Then StrT.Doc.AlbV.MostrarPackingList(Me, CodPedido)
+        End Sub
+
         ''' <summary>The internal messages of the user (the panel's "Ver mensaje").</summary>
         Private Sub BMensajeVer_Click(sender As Object, e As EventArgs) Handles BMensajeVer.Click
             Dim F As New FMensajes
