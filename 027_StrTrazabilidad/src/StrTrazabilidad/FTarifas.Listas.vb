@@ -8,7 +8,7 @@ Namespace StrTrazabilidad
         Private Function RellenaLvTarifas() As Boolean
             Try
                 If _StrGridTarifas Is Nothing Then _StrGridTarifas = New DorraLor.XtraGridManager(GridTarifas, _Sesion.Db, "StrT_Tarifas")
-                Return _StrGridTarifas.RellenaLista("SELECT DISTINCT TARIFA FROM TB_TARIFA_LIN WHERE EMPRESA=" & _Sesion.Db.SQL.PonComillas(_ST.Core.Sistema.Empresa.Codigo) & " ORDER BY TARIFA")
+                Return _StrGridTarifas.RellenaLista("SELECT TARIFA,DESCRIPCION,TIPO_TARIFA,CH_ACTIVA FROM TB_TARIFAS WHERE EMPRESA=" & _Sesion.Db.SQL.PonComillas(_ST.Core.Sistema.Empresa.Codigo) & " ORDER BY TARIFA")
             Catch ex As Exception
                 SW.Util.MostrarError(ex)
                 Return False

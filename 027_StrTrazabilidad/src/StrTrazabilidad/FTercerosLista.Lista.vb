@@ -36,7 +36,9 @@ Namespace StrTrazabilidad
                 Case Tabs.Contactos
                     TipoTercero = Celda(v, "TIPO_TER") : CodCentro = Celda(v, "CENTRO") : Contacto = Celda(v, "CODIGO")
             End Select
-            Return Celda(v, "COD_TERCERO", "TERCERO")
+            ' With no centre or contact in view, the third party in focus on its own tab.
+            Dim Cod As String = Celda(v, "COD_TERCERO", "TERCERO")
+            Return If(Cod <> "", Cod, Celda(_StrGridTerceros, "COD_TERCERO"))
         End Function
 
         ''' <summary>The condition of the filter boxes on the third parties' table (alias T); with ConWhere it starts with WHERE.</summary>

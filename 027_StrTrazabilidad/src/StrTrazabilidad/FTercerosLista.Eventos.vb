@@ -1,0 +1,140 @@
+Namespace StrTrazabilidad
+
+    ' The handlers of FTercerosLista's filter buttons, boxes, grids and menus that the first commit
+    ' names and nothing joined: each opens what its name says for the third party in focus.
+    Partial Class FTercerosLista
+
+        Private Sub BAgente_0_Click(sender As Object, e As EventArgs) Handles BAgente_0.Click
+            _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente_0, True)
+        End Sub
+
+        Private Sub BRuta_Click(sender As Object, e As EventArgs) Handles BRuta.Click
+            _ST.Core.Empresa.Rutas.WinPantallaSeleccionar(TRuta, "{Codigo},{Nombre}", "", True, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+        End Sub
+
+        Private Sub BTipoTercero_Click(sender As Object, e As EventArgs) Handles BTipoTercero.Click
+            _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(TTipoTercero, True, {"", "P", "C"}(Math.Max(0, CoTipoCorto.SelectedIndex)), Nothing)
+        End Sub
+
+        Private Sub Filtros_Changed(sender As Object, e As EventArgs) Handles CoTipoCorto.SelectedIndexChanged, ChVerCentrosTerceroActual.CheckedChanged, RehacerListaToolStripMenuItem.Click
+            RellenaLV()
+        End Sub
+
+        Private Sub TFiltro_KeyDown(sender As Object, e As KeyEventArgs) Handles TFiltro.KeyDown, TCentro.KeyDown
+            If e.KeyCode = Keys.Enter Then RellenaLV()
+        End Sub
+
+        Private Sub GridListaTerceros_DoubleClick(sender As Object, e As EventArgs) Handles GridListaTerceros.DoubleClick
+            EditarTerceroActual()
+        End Sub
+
+        Private Sub GridListaCentros_DoubleClick(sender As Object, e As EventArgs) Handles GridListaCentros.DoubleClick
+            EditarCentroActual()
+        End Sub
+
+        Private Sub Vinculos_Refrescar(sender As Object, e As EventArgs) Handles GridView2.SelectionChanged, SplitCTercerosVinculos.SplitGroupPanelCollapsed
+            Try
+                If Not SplitCTercerosVinculos.Collapsed Then _ST.Core.Empresa.Docs.RefrescarVinculos(SplitCTercerosVinculos, _StrGridTerceros, _ST.Core.Empresa.Terceros)
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Private Sub MaestroDeTercerosMenuItem_Click(sender As Object, e As EventArgs) Handles MaestroDeTercerosMenuItem.Click
+            _ST.Core.Empresa.Terceros.WinPantallaMaestro(MdiParent, "")
+        End Sub
+
+        Private Sub MaestroDeCentrosMenuItem_Click(sender As Object, e As EventArgs) Handles MaestroDeCentrosMenuItem.Click
+            _ST.Core.Empresa.Centros.WinPantallaMaestro(MdiParent, "")
+        End Sub
+
+        Private Sub CanalesEnvioDocMenuItem_Click(sender As Object, e As EventArgs) Handles CanalesEnvioDocMenuItem.Click
+            _ST.Core.Empresa.CanalesEnvioDoc.WinPantallaMaestro(MdiParent, "")
+        End Sub
+
+        Private Sub TSB_Buscar_Click(sender As Object, e As EventArgs) Handles TSB_Buscar.Click
+            _ST.Core.WinPantallaBuscador(MdiParent)
+        End Sub
+
+        ''' <summary>A column of the third party in focus, read from its table.</summary>
+        Private Function DatoTerceroActual(Campo As String) As String
+            Dim Cod As String = TerceroActual("", "", "")
+            If Cod = "" Then Return ""
+            Return _Sesion.Db.DataTable("SELECT " & Campo & " FROM " & _ST.Core.Empresa.TablaTerceros & " WHERE COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(Cod), Nothing, "Table", False).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "").FirstOrDefault & ""
+        End Function
+
+        Private Sub TSB_EnviarEmail_Click(sender As Object, e As EventArgs) Handles TSB_EnviarEmail.Click, EnviarPorEmailMenuItem.Click
+            StrT.Utilidades.NuevoEmail(DatoTerceroActual("EMAIL"))
+        End Sub
+
+        Private Sub TSB_www_Click(sender As Object, e As EventArgs) Handles TSB_www.Click
+            Try
+                Dim w As String = DatoTerceroActual("WWW")
+                If w = "" Then MsgBox("El tercero no tiene página web") Else Process.Start(w)
+            Catch ex As Exception
+                SW.Util.MostrarError(ex)
+            End Try
+        End Sub
+
+        Private Sub BuscarCIFIncorrectosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BuscarCIFIncorrectosToolStripMenuItem.Click
+            Dim F As New SW.FListaMensajes
+            For Each r As DataRow In _Sesion.Db.DataTable("SELECT COD_TERCERO,NOMBRE,NIF FROM " & _ST.Core.Empresa.TablaTerceros & " ORDER BY COD_TERCERO", Nothing, "Table", False).Rows
+                If Not CIF_EsCorrecto(r("NIF") & "") Then F.NuevaLinea(r("COD_TERCERO") & " " & r("NOMBRE") & " NIF: " & r("NIF"))
+            Next
+            F.ShowDialog()
+        End Sub
+
+        Private Sub VentasListaDePedidosMenuItem_Click(sender As Object, e As EventArgs) Handles VentasListaDePedidosMenuItem.Click
+            StrT.Doc.PedV.PantallaLista(MdiParent, TerceroActual("", "", ""))
+        End Sub
+
+        Private Sub VentasListaDeAlbaranesMenuItem_Click(sender As Object, e As EventArgs) Handles VentasListaDeAlbaranesMenuItem.Click
+            StrT.Doc.AlbV.MostrarLista(True, MdiParent, "", TerceroActual("", "", ""))
+        End Sub
+
+        Private Sub VentasListaDeFacturasMenuItem_Click(sender As Object, e As EventArgs) Handles VentasListaDeFacturasMenuItem.Click
+            StrT.Doc.Fra.PantallaLista(False, MdiParent, False, "", TerceroActual("", "", ""))
+        End Sub
+
+        Private Sub VentasNuevoPedidoMenuItem_Click(sender As Object, e As EventArgs) Handles VentasNuevoPedidoMenuItem.Click, Fly_VBNuevoPedido.Click
+            Dim Tipo As String = "", Centro As String = ""
+            Dim Cod As String = TerceroActual(Tipo, Centro, "")
+            StrT.Doc.PedV.PantallaNuevo(MdiParent, Cod, Centro, Tipo)
+        End Sub
+
+        Private Sub VentasNuevoAlbaranMenuItem_Click(sender As Object, e As EventArgs) Handles VentasNuevoAlbaranMenuItem.Click
+            Dim Tipo As String = "", Centro As String = ""
+            Dim Cod As String = TerceroActual(Tipo, Centro, "")
+            StrT.Doc.AlbV.PantallaNuevo(MdiParent, Cod, Centro, Tipo)
+        End Sub
+
+        Private Sub VentasNuevaFacturaMenuItem_Click(sender As Object, e As EventArgs) Handles VentasNuevaFacturaMenuItem.Click
+            StrT.Doc.Fra.PantallaNueva(False, TerceroActual("", "", ""), "", MdiParent)
+        End Sub
+
+        Private Sub ComprasListaPedidosMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasListaPedidosMenuItem.Click
+            StrT.Doc.PedC.PantallaLista(MdiParent, TerceroActual("", "", ""))
+        End Sub
+
+        Private Sub ComprasListaAlbaranesMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasListaAlbaranesMenuItem.Click
+            StrT.Doc.AlbC.PantallaLista(MdiParent, "A", TerceroActual("", "", ""))
+        End Sub
+
+        Private Sub ComprasListaFacturasMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasListaFacturasMenuItem.Click
+            StrT.Doc.Fra.PantallaLista(True, MdiParent, False, "", TerceroActual("", "", ""))
+        End Sub
+
+        Private Sub ComprasNuevoPedidoMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasNuevoPedidoMenuItem.Click
+            StrT.Doc.PedC.PantallaNuevo()
+        End Sub
+
+        Private Sub ComprasNuevoAlbaranMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasNuevoAlbaranMenuItem.Click
+            StrT.Doc.AlbC.PantallaNuevo(TerceroActual("", "", ""))
+        End Sub
+
+        Private Sub ComprasNuevaFacturaMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasNuevaFacturaMenuItem.Click
+            StrT.Doc.Fra.PantallaNueva(True, TerceroActual("", "", ""), "", MdiParent)
+        End Sub
+
+    End Class
+
+End Namespace
