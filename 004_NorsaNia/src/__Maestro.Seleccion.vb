@@ -154,6 +154,13 @@ Partial Public Class __Maestro
             Dim sql As String = SqlSeleccion(If(CampoId = "", "", "{Id},") & "{Codigo}," & mostrar, Condicion, If(Orden = "", mostrar, Orden))
             Return sl.CargarFuncionesSeleccion(CampoId, campoCod, mostrar, Database, sql, ValorDefecto, NoEditable)
         End If
+        Dim dx = TryCast(Combo, DevExpress.XtraEditors.SearchLookUpEdit)
+        If dx IsNot Nothing Then
+            ' A plain search lookup: its list is the code and the field shown, its value the code.
+            Dim mostrar As String = ReemplazaVariablesSql(If(CampoMostrar = "", "{CampoNombre}", CampoMostrar))
+            Dim campoCod As String = If(CamposCodigo.Length > 0, CamposCodigo(CamposCodigo.Length - 1), CampoId)
+            Return DorraLor.ClXtraEditors.SearchLookupEdit.Rellenar(dx, CalculaDT(SqlSeleccion("{Codigo}," & mostrar, Condicion, If(Orden = "", mostrar, Orden))), ValorDefecto, NoEditable, campoCod, mostrar)
+        End If
         Dim be = TryCast(Combo, DevExpress.XtraEditors.ComboBoxEdit)
         If be Is Nothing Then Throw New ArgumentException("WinRellenaCombo: control no admitido " & Combo.GetType.Name)
         Return WinRellenaCombo(be, LineaEnBlanco, Condicion, CampoMostrar, False, Not NoEditable, ValorDefecto, Orden)

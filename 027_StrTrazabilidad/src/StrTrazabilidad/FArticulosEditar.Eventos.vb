@@ -1,11 +1,12 @@
 Namespace StrTrazabilidad
 
     ' The handlers of FArticulosEditar's pick buttons and combos that the first commit names and
-    ' nothing joined. A combo changed by hand turns red: GrabarDatos saves the combos that are red.
+    ' nothing joined. A combo changed once the data are in (RellenarDatos makes _FormDatos) turns
+    ' red: GrabarDatos saves the combos that are red.
     Partial Class FArticulosEditar
 
         Private Sub Combos_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoEstado.SelectedIndexChanged, CoTipoUd.SelectedIndexChanged, CoUd.SelectedIndexChanged
-            CType(sender, Control).ForeColor = Color.Red
+            If _FormDatos IsNot Nothing Then CType(sender, Control).ForeColor = Color.Red
         End Sub
 
         Private Sub BUdCompra_Click(sender As Object, e As EventArgs) Handles BUdCompra.Click
