@@ -37,7 +37,7 @@ Namespace StrTrazabilidad
                 Dim Tabla As String = _ST.Core.Empresa.TablaCentros
                 If _EsNuevo Then
                     If (_CodTercero & "") = "" OrElse TTipoTercero.Text.Trim = "" OrElse TCodCentro.Text.Trim = "" Then MsgBox("Indique el tercero, el tipo y el código del centro") : Return
-                    If _ST.Core.Empresa.TiposTercero.DimeNombre(TTipoTercero.Text.Trim) = "" Then MsgBox("No existe el tipo de tercero " & TTipoTercero.Text) : Return
+                    If Not _ST.Core.Empresa.TiposTercero.Existe(TTipoTercero.Text.Trim, False) Then MsgBox("No existe el tipo de tercero " & TTipoTercero.Text) : Return
                     _TipoTercero = TTipoTercero.Text.Trim
                     _CodCentro = TCodCentro.Text.Trim
                     If _Sesion.Db.NuevoRegistro(Tabla, {"COD_TIPO", "COD_TERCERO", "COD_CENTRO"}, {_TipoTercero, _CodTercero, _CodCentro}) = 0 Then Return
