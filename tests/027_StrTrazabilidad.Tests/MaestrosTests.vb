@@ -1,0 +1,156 @@
+''' <summary>
+''' The masters 027 opens from FMain's Mantenimiento menu and its INICIAR:ARTICULOS / TERCEROS / TARIFAS
+''' options: third parties and their delivery centres (FTercerosLista, FTerceroNuevo, FTercerosCentro),
+''' articles (FArticulosLista, FArticulosEditar) and tariffs with their prices (FTarifas, FTarifa,
+''' FTarifasNuevaLinea), each clicked as a user does, then the checks they make on what is typed.
+''' </summary>
+Public Class MaestrosTests
+
+    Private Shared Sub Evento(c As Object, metodo As String, e As EventArgs)
+        GetType(Control).GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {e})
+        Base027.Pausa(50)
+    End Sub
+
+    Private Shared Sub Escribir(f As Object, campo As String, texto As String)
+        DirectCast(Base027.Ctl(f, campo), Control).Text = texto
+    End Sub
+
+    ' D: the list's Nuevo makes an active customer, Enter in its filter finds it, Nuevo on the
+    ' centres tab gives it a delivery centre (an unknown type is refused first), and a double click
+    ' on the centre opens it again with what was saved.
+    <Fact>
+    Public Sub Terceros_ClienteConCentro_PorLaLista()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='T901'")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='T901'")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='C9'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,Tipo) VALUES ('C9','Clientes','C')")
+            Dim f = b.Mostrar(New StrTrazabilidad.FTercerosLista)
+            b.Dialogos.Acciones("FTerceroNuevo") = Sub(d)
+                                                       Escribir(d, "TCodigo", "T901")
+                                                       Escribir(d, "TNombre", "Carnes Norte SL")
+                                                       Escribir(d, "TTipo", "C9")
+                                                       Base027.Clic(d.AcceptButton)
+                                                   End Sub
+            Base027.Clic(f.TSBNuevo)
+            Assert.Equal("A", b.Valor("SELECT SITUACION FROM TB_TERCEROS WHERE COD_TERCERO='T901'"))
+
+            f.TFiltro.Text = "T901"
+            Evento(f.TFiltro, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal(1, f.GridView2.RowCount)
+
+            f.TabC.SelectedIndex = 1
+            Base027.Pausa()
+            b.Dialogos.Acciones("FTercerosCentro") = Sub(d)
+                                                         Dim c = DirectCast(d, StrTrazabilidad.FTercerosCentro)
+                                                         c.TTipoTercero.Text = "ZZ"
+                                                         c.TCodCentro.Text = "01"
+                                                         c.TNombre.Text = "Almacen Burgos"
+                                                         Base027.Clic(c.BAceptar)
+                                                         c.TTipoTercero.Text = "C9"
+                                                         Base027.Clic(c.BAceptar)
+                                                     End Sub
+            Base027.Clic(f.TSBNuevo)
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No existe el tipo de tercero ZZ"))
+            Assert.Equal("Almacen Burgos", b.Valor("SELECT NOMBRE FROM TB_CENTROS WHERE COD_TIPO='C9' AND COD_TERCERO='T901' AND COD_CENTRO='01'"))
+
+            Dim leido As String = ""
+            b.Dialogos.Acciones("FTercerosCentro") = Sub(d)
+                                                         leido = DirectCast(d, StrTrazabilidad.FTercerosCentro).TNombre.Text
+                                                         Base027.Clic(DirectCast(d, StrTrazabilidad.FTercerosCentro).BCancelar)
+                                                     End Sub
+            Evento(f.GridListaCentros, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal("Almacen Burgos", leido)
+        End Using
+    End Sub
+
+    ' The centre card: accepting with no centre code saves nothing and says so; cancelling a new
+    ' one gives no third party back, so Centros.PantallaNuevo answers False.
+    <Fact>
+    Public Sub CentroNuevo_SinCodigo_NoSeGraba()
+        Using b As New Base027
+            b.Dialogos.Acciones("FTercerosCentro") = Sub(d)
+                                                         Dim c = DirectCast(d, StrTrazabilidad.FTercerosCentro)
+                                                         c.TTipoTercero.Text = "C9"
+                                                         Base027.Clic(c.BAceptar)
+                                                         Base027.Clic(c.BCancelar)
+                                                     End Sub
+            Assert.False(StrTrazabilidad.StrT.Datos.Terceros.Centros.PantallaNuevo("T902"))
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Indique el tercero, el tipo y el código del centro"))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_CENTROS WHERE COD_TERCERO='T902'"))
+        End Using
+    End Sub
+
+    ' C: two articles through the list's Nuevo; the unit chosen by hand is saved, the combos the
+    ' card fills on opening are not; a code already taken is refused and the card stays open.
+    <Fact>
+    Public Sub Articulos_DosNuevos_YUnCodigoRepetido()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO IN ('A901','A902')")
+            Dim f = b.Mostrar(New StrTrazabilidad.FArticulosLista)
+            For Each a In {"A901", "A902"}
+                b.Dialogos.Acciones("FArticulosEditar") = Sub(d)
+                                                              Dim e = DirectCast(d, StrTrazabilidad.FArticulosEditar)
+                                                              e.TCodigo.Text = a
+                                                              e.TNombre.Text = "Articulo " & a
+                                                              If a = "A901" Then e.CoUd.SelectedIndex = 1
+                                                              Base027.Clic(e.BCerrar)
+                                                          End Sub
+                Base027.Clic(f.BArticulosNuevo)
+            Next
+            Assert.Equal("Articulo A902", b.Valor("SELECT NOMBRE FROM ARTICULOS WHERE COD_ARTICULO='A902'"))
+            Assert.Equal("1", b.Valor("SELECT TIPO_PRECIO FROM ARTICULOS WHERE COD_ARTICULO='A901'"))
+            Assert.Equal("", b.Valor("SELECT ESTADO FROM ARTICULOS WHERE COD_ARTICULO='A902'"))
+
+            Dim abierta As Boolean
+            b.Dialogos.Acciones("FArticulosEditar") = Sub(d)
+                                                          Dim e = DirectCast(d, StrTrazabilidad.FArticulosEditar)
+                                                          e.TCodigo.Text = "A901"
+                                                          e.TNombre.Text = "Otro"
+                                                          Base027.Clic(e.BCerrar)
+                                                          abierta = e.Visible
+                                                          Base027.Clic(e.BCancelar)
+                                                      End Sub
+            Base027.Clic(f.BArticulosNuevo)
+            Assert.True(abierta)
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("YA EXISTE EL ARTICULO: A901"))
+            Assert.Equal("Articulo A901", b.Valor("SELECT NOMBRE FROM ARTICULOS WHERE COD_ARTICULO='A901'"))
+        End Using
+    End Sub
+
+    ' E: Nueva tarifa makes the tariff, Nuevo on its prices gives an article its price (an unknown
+    ' article is refused first), and the tariffs then price that article.
+    <Fact>
+    Public Sub Tarifas_NuevaTarifaYPrecio()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TARIFA_LIN WHERE TARIFA='T9'")
+            b.Sql("DELETE FROM TB_TARIFAS WHERE TARIFA='T9'")
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='A903'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('A903','Lomo')")
+            Dim f = b.Mostrar(New StrTrazabilidad.FTarifas)
+            b.Dialogos.Acciones("FTarifa") = Sub(d)
+                                                 Escribir(d, "TTarifa", "T9")
+                                                 Escribir(d, "TNombre", "Tarifa general")
+                                                 DirectCast(Base027.Ctl(d, "RaVentas"), RadioButton).Checked = True
+                                                 Base027.Clic(Base027.Ctl(d, "TSB_Aceptar"))
+                                             End Sub
+            Base027.Clic(f.TSB_TarifasNuevo)
+            Assert.Equal("V", b.Valor("SELECT TIPO_TARIFA FROM TB_TARIFAS WHERE TARIFA='T9'"))
+
+            f.TTarifa.Text = "T9"
+            Dim aviso As String = ""
+            b.Dialogos.Acciones("FTarifasNuevaLinea") = Sub(d)
+                                                            Escribir(d, "TArticulo", "ZZZ")
+                                                            Escribir(d, "TPrecio", "7.5")
+                                                            Base027.Clic(Base027.Ctl(d, "TSB_Aceptar"))
+                                                            aviso = DirectCast(Base027.Ctl(d, "LInfo"), Object).Text
+                                                            Escribir(d, "TArticulo", "A903")
+                                                            Base027.Clic(Base027.Ctl(d, "TSB_Aceptar"))
+                                                        End Sub
+            Base027.Clic(f.TSB_PreciosNuevo)
+            Assert.Equal("Artículo incorrecto", aviso)
+            Assert.Equal(7.5, b.ST.Core.Empresa.Tarifas.DimePrecio(False, "T9", "A903"))
+        End Using
+    End Sub
+
+End Class
