@@ -25,6 +25,8 @@ Public Class MaestrosTests
             b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='T901'")
             b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='C9'")
             b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,Tipo) VALUES ('C9','Clientes','C')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='T900'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION) VALUES ('T900','Otro cliente','A')")
             Dim f = b.Mostrar(New StrTrazabilidad.FTercerosLista)
             b.Dialogos.Acciones("FTerceroNuevo") = Sub(d)
                                                        Escribir(d, "TCodigo", "T901")
@@ -34,6 +36,7 @@ Public Class MaestrosTests
                                                    End Sub
             Base027.Clic(f.TSBNuevo)
             Assert.Equal("A", b.Valor("SELECT SITUACION FROM TB_TERCEROS WHERE COD_TERCERO='T901'"))
+            Assert.True(f.GridView2.RowCount > 1)
 
             f.TFiltro.Text = "T901"
             Evento(f.TFiltro, "OnKeyDown", New KeyEventArgs(Keys.Enter))
@@ -100,7 +103,7 @@ Public Class MaestrosTests
             Next
             Assert.Equal("Articulo A902", b.Valor("SELECT NOMBRE FROM ARTICULOS WHERE COD_ARTICULO='A902'"))
             Assert.Equal("1", b.Valor("SELECT TIPO_PRECIO FROM ARTICULOS WHERE COD_ARTICULO='A901'"))
-            Assert.Equal("", b.Valor("SELECT ESTADO FROM ARTICULOS WHERE COD_ARTICULO='A902'"))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM ARTICULOS WHERE COD_ARTICULO='A902' AND TIPO_UD IS NULL AND ESTADO IS NULL"))
 
             Dim abierta As Boolean
             b.Dialogos.Acciones("FArticulosEditar") = Sub(d)
