@@ -593,7 +593,7 @@ namespace DevExpress.XtraBars
             if (!built || bar == null || bar.Manager != this || form == null) return;
             foreach (var l in bar.LinksPersistInfo.Take()) bar.ItemLinks.Add(l.Item, l.BeginGroup);
             var old = bar.Strip;
-            ToolStrip strip = bar == mainMenu ? new MenuStrip() : bar == statusBar ? new StatusStrip { SizingGrip = false } : new ToolStrip { GripStyle = ToolStripGripStyle.Hidden };
+            ToolStrip strip = bar == mainMenu ? new MenuStrip { AllowMerge = false } : bar == statusBar ? new StatusStrip { SizingGrip = false } : new ToolStrip { GripStyle = ToolStripGripStyle.Hidden };
             strip.Text = bar.Text; strip.Name = bar.BarName; strip.Visible = bar.Visible; strip.Stretch = true; strip.CanOverflow = true;
             strip.TabStop = false;
             if (bar == statusBar) strip.LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow;
