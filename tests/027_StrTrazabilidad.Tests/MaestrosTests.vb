@@ -121,7 +121,7 @@ Public Class MaestrosTests
         End Using
     End Sub
 
-    ' E: Nueva tarifa makes the tariff, Nuevo on its prices gives an article its price (an unknown
+    ' E: Nueva tarifa makes the tariff (Editar tarifa shows it again), Nuevo on its prices gives an article its price (an unknown
     ' article is refused first), and the tariffs then price that article.
     <Fact>
     Public Sub Tarifas_NuevaTarifaYPrecio()
@@ -139,6 +139,14 @@ Public Class MaestrosTests
                                              End Sub
             Base027.Clic(f.TSB_TarifasNuevo)
             Assert.Equal("V", b.Valor("SELECT TIPO_TARIFA FROM TB_TARIFAS WHERE TARIFA='T9'"))
+            ' Editar tarifa opens the card of the tariff in focus with what was saved.
+            Dim nombre As String = ""
+            b.Dialogos.Acciones("FTarifa") = Sub(d)
+                                                 nombre = DirectCast(Base027.Ctl(d, "TNombre"), Control).Text
+                                                 Base027.Clic(Base027.Ctl(d, "TSB_Cancelar"))
+                                             End Sub
+            Base027.Clic(f.TSB_TarifasEditar)
+            Assert.Equal("Tarifa general", nombre)
 
             f.TTarifa.Text = "T9"
             Dim aviso As String = ""

@@ -4012,6 +4012,8 @@ CREATE TABLE TB_TARIFAS (
     PORC_DTO_BASE decimal(18,4),
     CH_MAQUILA bit,
     TIPO_TARIFA varchar(20),
+    -- The tariff card's "Requiere contrato" (FTarifa: ChContrato).
+    CH_Contrato bit,
     PRIMARY KEY (Empresa, Tarifa)
 );
 
