@@ -555,6 +555,7 @@ CREATE TABLE ELEM_RECEPCION (
     PROVEEDOR varchar(50),
     PRECIO_ALMACEN decimal(18,4),
     LoteDestino varchar(30),
+    Lote2Destino varchar(30),
     Fecha_Escaner datetime,
     Crotal_Propio varchar(50),
     Tipo_Or varchar(20),
@@ -1641,7 +1642,8 @@ CREATE TABLE TbControlTiempos (
 
 CREATE TABLE TbControlTiemposOperaciones (
     tarea varchar(50),
-    DESCRIPCION varchar(100)
+    DESCRIPCION varchar(100),
+    Orden int
 );
 
 CREATE TABLE TbDesgloseObs (
@@ -1718,6 +1720,16 @@ CREATE TABLE TB_ACABADOS (
 
 CREATE TABLE TB_ALBC_CAB (
     COD_PEDIDO varchar(22) NOT NULL,
+    FECHA_PEDIDO datetime,
+    PreciosOK bit,
+    Base decimal(18,4),
+    Iva decimal(18,4),
+    Irpf decimal(18,4),
+    Total decimal(18,4),
+    FIRMAS_VALIDAS text,
+    FIRMAS_PTES_FRA text,
+    TRANSPORTE varchar(50),
+    DEL_ENTR varchar(50),
     UsuarioCrea varchar(20),
     FechaCrea datetime,
     Modificado_Por varchar(20),
@@ -1822,6 +1834,12 @@ CREATE TABLE TB_ALBC_DET (
 
 CREATE TABLE TB_ALBC_LIN (
     COD_PEDIDO varchar(20) NOT NULL,
+    Base decimal(18,4),
+    Iva decimal(18,4),
+    Irpf decimal(18,4),
+    Total decimal(18,4),
+    Precio decimal(18,4),
+    Envase varchar(20),
     NUM_LINEA int NOT NULL,
     UD_REAL decimal(18,4),
     KG_REAL decimal(18,4),
@@ -4585,6 +4603,18 @@ CREATE TABLE UT_ReglasGrid (
     TipoLista varchar(20),
     CodLista varchar(20),
     Equipo varchar(50)
+);
+
+CREATE TABLE UT_Vinculos (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Documento varchar(25),
+    Numero varchar(30),
+    Ruta text,
+    Tipo varchar(20),
+    Nombre varchar(50),
+    FechaCaducidad datetime,
+    FechaAnulacion datetime,
+    Orden int
 );
 
 CREATE TABLE ZA_COLUMNAS (
