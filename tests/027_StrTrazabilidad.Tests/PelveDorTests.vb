@@ -91,6 +91,7 @@ Public Class PelveDorTests
                 Dim g = DirectCast(p.MdiChildren.Single, PelveDor.Formulario)
                 ' In design the label shows its SQL; its menu's Propiedades opens FPropiedadesControl.
                 Assert.StartsWith("Piezas {{SQL:", g.Controls("1").Text)
+                ' The control the menu was opened on, as its Opening handler keeps it.
                 GetType(PelveDor.Formulario).GetField("_origenMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(g, g.Controls("1"))
                 b.Dialogos.Acciones("FPropiedadesControl") = Sub(f)
                                                                  DirectCast(Base027.Ctl(f, "TAlto"), Control).Text = "45"
