@@ -4388,6 +4388,22 @@ CREATE TABLE ZA_COLUMNAS (
     Tabla varchar(50)
 );
 
+CREATE TABLE ZD_Dashboards (
+    IdDashboard int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Codigo varchar(25) NOT NULL,
+    Nombre varchar(100),
+    Ruta varchar(255),
+    Permisos varchar(255),
+    MsRefrescar int DEFAULT 0,
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones varchar(255)
+);
+
 CREATE TABLE ZE_EXPORT_CAB (
     CODIGO varchar(20) NOT NULL,
     Nombre varchar(100),
