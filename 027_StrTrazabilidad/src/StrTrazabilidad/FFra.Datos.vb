@@ -29,7 +29,7 @@ Namespace StrTrazabilidad
                 LRec.Text = Format(SL.__DB.__A_Double(v("RE_DIV")), FMTMoneda)
                 LTotalFra.Text = Format(SL.__DB.__A_Double(v("TOTAL_DIV")), FMTMoneda)
                 _Editable = v("ESTADO") = "" OrElse v("ESTADO") = "P"
-                Dim lin As DataTable = _Sesion.Db.DataTable("SELECT * FROM " & TablaLin & " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(CodFra) & " ORDER BY NUM_LINEA", Nothing, "Table", False)
+                Dim lin As DataTable = _Sesion.Db.DataTable("SELECT NUM_LINEA,CODIGO,CONCEPTO,UD,KG,PRECIO_DIVISA,IMPORTE_BRUTO,BASE_EUR,P_IVA,ALBARAN FROM " & TablaLin & " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(CodFra) & " ORDER BY NUM_LINEA", Nothing, "Table", False)
                 If lin IsNot Nothing Then SW.Form.Control.LV.RellenaLV(LvLineas, lin)
                 Return True
             Catch ex As Exception

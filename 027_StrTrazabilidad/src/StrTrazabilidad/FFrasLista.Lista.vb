@@ -1,0 +1,182 @@
+Imports SW.Util
+Imports StrTrazabilidad.StrT
+
+Namespace StrTrazabilidad
+
+    ' The handlers of FFrasLista that the first commit names and lacks: the list of the sales or
+    ' purchase invoices (header table of the side, filtered by series, third party, dates and
+    ' state), and its buttons and menu items that act on the invoice in focus or the selection
+    ' through Doc.Fra.
+    Partial Class FFrasLista
+
+        Private Sub FFrasLista_Load(sender As Object, e As EventArgs) Handles Me.Load
+            Try
+                If EsCompra Then
+                    TablaCab = TablaFraCCab : TablaLin = TablaFraCLin : TablaRes = TablaFraCRes : TablaDet = TablaFraCObs
+                    LInfoLista.Text = "FACTURAS DE COMPRA"
+                Else
+                    TablaCab = TablaFraVCab : TablaLin = TablaFraVLin : TablaRes = TablaFraVRes : TablaDet = TablaFraVObs
+                    LInfoLista.Text = "FACTURAS DE VENTA"
+                End If
+                TablaVto = Doc.Fra.Vencimientos.TablaV(EsCompra)
+                CoEstado.Items.AddRange({"Todas", "Provisionales", "Definitivas"})
+                CoEstado.SelectedIndex = 0
+                _StrGrid = New DorraLor.XtraGridManager(GridControl1, _Sesion.Db, If(EsCompra, "StrT_FraC", "StrT_FraV"), "", "")
+                FormCargado = True
+                RehacerLista()
+            Catch ex As Exception
+                MostrarError(ex, "")
+            End Try
+        End Sub
+
+        Private Sub FFrasLista_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+            If FinalizarAlCerrar Then End
+        End Sub
+
+        ''' <summary>Fills the grid with the invoices that the filters give; the code is the first column.</summary>
+        Private Function RehacerLista() As Boolean
+            Try
+                If Not FormCargado Then Return False
+                Dim Sql As String = "SELECT COD_FACTURA,SERIE,NUMERO,NUMEROD,FECHA,TIPO_TERCERO,COD_TERCERO,COD_CENTRO,RAZON_SOCIAL,BASE_DIV,IVA_DIV,TOTAL_DIV,DIVISA,ESTADO" &
+                                    " FROM " & TablaCab & " WHERE 1=1"
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "SERIE", TSerie.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "COD_TERCERO", TTercero.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.CondicionFechas("FECHA", TFecha_0.Text, TFecha_1.Text, True, False)
+                Select Case CoEstado.SelectedIndex
+                    Case 1 : Sql &= " AND ESTADO='P'"
+                    Case 2 : Sql &= " AND ESTADO='D'"
+                End Select
+                Sql &= " ORDER BY FECHA,COD_FACTURA"
+                UltimaSql = Sql
+                If Not _StrGrid.RellenaLista(Sql) Then
+                    If _StrGrid.ErrorEx IsNot Nothing Then MsgBox(_StrGrid.ErrorEx.ToString)
+                    Return False
+                End If
+                LNRegistros.Text = Format(_StrGrid.GridV.RowCount, "")
+                Return True
+            Catch ex As Exception
+                MostrarError(ex, "")
+            End Try
+        End Function
+
+        Private Function Actual() As String
+            Dim Cod As String = Datos.Grid.Actual(_StrGrid, Nothing)
+            If Cod = "" Then MsgBox("No hay ninguna factura seleccionada")
+            Return Cod
+        End Function
+
+        Private Function Seleccion() As String()
+            Dim S() As String = Datos.Grid.Seleccion(_StrGrid)
+            If S Is Nothing OrElse S.Length = 0 Then MsgBox("No hay ninguna factura seleccionada") : Return New String() {}
+            Return S
+        End Function
+
+        Private Sub TSB_RehacerLista_Click(sender As Object, e As EventArgs) Handles TSB_RehacerLista.Click, RehacerListaToolStripMenuItem.Click
+            RehacerLista()
+        End Sub
+
+        Private Sub CoEstado_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoEstado.SelectedIndexChanged
+            RehacerLista()
+        End Sub
+
+        Private Sub TFecha_KeyDown(sender As Object, e As KeyEventArgs) Handles TFecha_0.KeyDown, TFecha_1.KeyDown
+            If e.KeyCode = Keys.Enter Then RehacerLista()
+        End Sub
+
+        Private Sub TFecha_Enter(sender As Object, e As EventArgs) Handles TFecha_0.Enter, TFecha_1.Enter
+            DirectCast(sender, TextBox).SelectAll()
+        End Sub
+
+        Private Sub BFecha_0_Click(sender As Object, e As EventArgs) Handles BFecha_0.Click
+            MostrarCalendario(TFecha_0)
+        End Sub
+
+        Private Sub BFecha_1_Click(sender As Object, e As EventArgs) Handles BFecha_1.Click
+            MostrarCalendario(TFecha_1)
+        End Sub
+
+        Private Sub BTercero_Click(sender As Object, e As EventArgs) Handles BTercero.Click
+            _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TTercero, True, True, "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "", "A", Nothing)
+        End Sub
+
+        Private Sub TSB_Editar_Click(sender As Object, e As EventArgs) Handles TSB_Editar.Click, EditarActualMenuItem.Click, GridControl1.DoubleClick
+            Dim Cod As String = Actual()
+            If Cod <> "" Then Doc.Fra.PantallaEditar(MdiParent, EsCompra, Cod)
+        End Sub
+
+        Private Sub TSB_Nueva_Click(sender As Object, e As EventArgs) Handles TSB_Nueva.Click
+            Doc.Fra.PantallaNueva(EsCompra, TTercero.Text, "", MdiParent)
+            RehacerLista()
+        End Sub
+
+        Private Sub TSB_Imprimir_Click(sender As Object, e As EventArgs) Handles TSB_Imprimir.Click, ImprimirFacturaToolStripMenuItem.Click
+            Dim Cod As String = Actual()
+            If Cod <> "" Then Doc.Fra.Imprimir(EsCompra, Cod, False)
+        End Sub
+
+        Private Sub TSB_VistaPrevia_Click(sender As Object, e As EventArgs) Handles TSB_VistaPrevia.Click
+            Dim Cod As String = Actual()
+            If Cod <> "" Then Doc.Fra.Imprimir(EsCompra, Cod, True)
+        End Sub
+
+        Private Sub ImprimirFacturasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirFacturasToolStripMenuItem.Click
+            For Each Cod In Seleccion()
+                Doc.Fra.Imprimir(EsCompra, Cod, False)
+            Next
+        End Sub
+
+        Private Sub PasarDefinitivaMenuItem_Click(sender As Object, e As EventArgs) Handles PasarDefinitivaMenuItem.Click
+            For Each Cod In Seleccion()
+                Doc.Fra.PasarADefinitiva(EsCompra, TablaCab, Cod)
+            Next
+            RehacerLista()
+        End Sub
+
+        Private Sub PasarProvisionalMenuItem_Click(sender As Object, e As EventArgs) Handles PasarProvisionalMenuItem.Click
+            For Each Cod In Seleccion()
+                Doc.Fra.PasarAProvisional(EsCompra, TablaCab, Cod, True)
+            Next
+            RehacerLista()
+        End Sub
+
+        Private Sub RecalcularFacturasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecalcularFacturasToolStripMenuItem.Click
+            For Each Cod In Seleccion()
+                Doc.Fra.Calcular(EsCompra, Cod, True)
+            Next
+            RehacerLista()
+        End Sub
+
+        Private Sub BorrarActualMenu_Click(sender As Object, e As EventArgs) Handles BorrarActualMenu.Click
+            Dim Cod As String = Actual()
+            If Cod <> "" AndAlso Doc.Fra.Borrar(EsCompra, Cod) Then RehacerLista()
+        End Sub
+
+        Private Sub SeleccionBorrarMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionBorrarMenuItem.Click
+            Dim S() As String = Seleccion()
+            If S.Length = 0 OrElse MsgBox("¿Borrar " & S.Length & " facturas?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+            For Each Cod In S
+                Doc.Fra.Borrar(EsCompra, Cod, True)
+            Next
+            RehacerLista()
+        End Sub
+
+        Private Sub MostrarFichaTerceroMenuItem_Click(sender As Object, e As EventArgs) Handles MostrarFichaTerceroMenuItem.Click
+            Dim DR As DataRow = Nothing
+            If Datos.Grid.Actual(_StrGrid, DR) <> "" Then Datos.Terceros.PantallaEditar(DR("COD_TERCERO").ToString)
+        End Sub
+
+        Private Sub TSB_CopiarLista_Click(sender As Object, e As EventArgs) Handles TSB_CopiarLista.Click, CopiarListadoCompletoToolStripMenuItem.Click
+            _StrGrid.Copiar(False, False)
+        End Sub
+
+        Private Sub CopiarSeleccionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopiarSelecciónToolStripMenuItem.Click
+            _StrGrid.Copiar(True, False)
+        End Sub
+
+        Private Sub TSB_Cerrar_Click(sender As Object, e As EventArgs) Handles TSB_Cerrar.Click, CerrarPantallaToolStripMenuItem.Click
+            Close()
+        End Sub
+
+    End Class
+
+End Namespace

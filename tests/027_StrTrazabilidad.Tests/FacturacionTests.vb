@@ -1,0 +1,122 @@
+''' <summary>
+''' Invoicing (027 area I): closed delivery notes of a customer grouped into one sales invoice from
+''' FMain's Ventas › Agrupar albaranes (FAlbVAgruparEnFra), the invoice in the list (FFrasLista) and
+''' on its own screen (FFra), printed; a purchase invoice; and the rules those jobs rest on.
+''' </summary>
+Public Class FacturacionTests
+
+    ' A customer CFAC (type C, VAT regime VNAC) with two closed delivery notes of article AFAC,
+    ' made through 028's own delivery-note code; the masters they name are the test's set-up.
+    Private Shared Function DosAlbaranes(b As Base027, Optional cliente As String = "CFAC") As String()
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO IN ('C','P')")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo) VALUES ('C', 'Clientes', 'CLIENTE')")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo) VALUES ('P', 'Proveedores', 'PROVEEDOR')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & cliente & "'")
+        b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='" & cliente & "'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION, REGIVAVENTA, REGIVACOMPRA, SERIE_FRAV) VALUES ('" & cliente & "', 'Cliente " & cliente & "', 'C', 'A', 'VNAC', 'CNAC', 'MM')")
+        b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO, COD_CENTRO, COD_TIPO, Nombre) VALUES ('" & cliente & "', '0', 'C', 'Central')")
+        b.Sql("DELETE FROM D_Tipos_Iva WHERE TipIva='G'")
+        b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('G', 'General', 21, 5.2)")
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='AFAC'")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TipoIvaVenta, TipoIvaCompra, TIPO_PRECIO) VALUES ('AFAC', 'Lomo', 'G', 'G', 1)")
+        ' The counters the program asks for the first time a series is numbered ("X-0").
+        For Each c In {"AV|AA", "FPV|MM", "FD|MM", "FPC|FC"}
+            Dim t = c.Split("|"c)
+            If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE TIPO='" & t(0) & "' AND SERIE='" & t(1) & "'") = "0" Then
+                b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('" & t(0) & "', 'EMP1', '01', '9999', '" & t(1) & "', 0)")
+            End If
+        Next
+        Dim albv = b.ST.Core.Empresa.Docs.AlbV
+        Dim codigos As New List(Of String)
+        For Each kg In {10.0, 4.0}
+            Dim cod = albv.GrabarCabecera("V", cliente, "0", Today, Today, "C")
+            Assert.NotEqual("", cod)
+            Assert.NotEqual(0, albv.GrabarLinea(cod, Today, "AFAC", cliente, "0", "C", "", 1, kg, 5.0, 1, kg))
+            Assert.True(albv.Cerrar(cod, Date.Today, False, "", 0, True))
+            codigos.Add(cod)
+        Next
+        Return codigos.ToArray
+    End Function
+
+    <Fact>
+    Public Sub AgruparAlbaranes_UnaFacturaPorCliente()
+        Using b As New Base027
+            Dim albs = DosAlbaranes(b)
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "VentasFraAgruparAlb"))
+            Dim f = Base027.Abierto("FAlbVAgruparEnFra")
+            Assert.NotNull(f)
+            DirectCast(Base027.Ctl(f, "OCliente_0"), RadioButton).Checked = True
+            DirectCast(Base027.Ctl(f, "TCliente"), TextBox).Text = "CFAC"
+            Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
+            Dim disp = DirectCast(Base027.Ctl(f, "LDISP"), ListBox)
+            Assert.Equal(4, disp.Items.Count)
+            disp.SetSelected(2, True) : disp.SetSelected(3, True)
+            Base027.Clic(Base027.Ctl(f, "BFlecha_0"))
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(f, "BFacturar"))
+            Base027.Pausa()
+            Dim fra = b.Valor("SELECT COD_FACTURA FROM TB_PEDIDOS WHERE COD_PEDIDO='" & albs(0) & "'")
+            Assert.NotEqual("", fra)
+            Assert.Equal(fra, b.Valor("SELECT COD_FACTURA FROM TB_PEDIDOS WHERE COD_PEDIDO='" & albs(1) & "'"))
+            ' Price per unit (TIPO_PRECIO 1): 1 ud at 5 in each note, 21 % VAT.
+            Assert.Equal("12.1", b.Valor("SELECT TOTAL_EUR FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+        End Using
+    End Sub
+
+    ' The report engine's tables and an invoice report (code and customer), named in the settings.
+    Private Shared Sub InformeFactura(b As Base027)
+        Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+        For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+            b.Sql("DELETE FROM " & t & " WHERE INFORME='FRAV'")
+        Next
+        b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('FRAV', 'Factura', 'Ventas', 1, 0, 0, 1, 1, 'DX')")
+        b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('FRAV', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'C.COD_FACTURA,C.RAZON_SOCIAL', 'TB_CABFACT C', 'C.COD_FACTURA', 1)")
+        b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('FRAV', 1, 1, 1, 'C', 'RAZON_SOCIAL', 1, 0, 0, 0)")
+        b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='FraVCodImpresion'")
+        b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('FraVCodImpresion', 'FRAV', '*', '*', '*')")
+    End Sub
+
+    ' The jobs the default printer (CUPS-PDF "PDF") has completed.
+    Private Shared Function Trabajos() As Integer
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
+    <Fact>
+    Public Sub ListaDeFacturas_AbreLaFacturaYLaImprime()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim albs = DosAlbaranes(b, "CLIS")
+            ' The program's own invoicing of one note (the table names are set by FMain's start).
+            Dim fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
+            Assert.NotEqual("", fra)
+            Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
+            Dim l = Base027.Abierto("FFrasLista")
+            DirectCast(Base027.Ctl(l, "TTercero"), TextBox).Text = "CLIS"
+            Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+            Dim g = DirectCast(Base027.Ctl(l, "GridView1"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal(1, g.RowCount)
+            g.FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
+            Dim f = Base027.Abierto("FFra")
+            Assert.Equal(fra, DirectCast(Base027.Ctl(f, "LCodigo"), Label).Text)
+            Assert.Equal(2, DirectCast(Base027.Ctl(f, "LvLineas"), ListView).Items.Count)
+            ' Printing asks to make it definitive (Yes), then sends it to the default printer.
+            InformeFactura(b)
+            Dim antes = Trabajos()
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(f, "BImprimir"))
+            Assert.Equal("D", b.Valor("SELECT ESTADO FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Assert.Equal("1", b.Valor("SELECT N_IMPRESA FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Dim fin = Now.AddSeconds(20)
+            Do While Trabajos() = antes AndAlso Now < fin
+                Base027.Pausa(500)
+            Loop
+            Assert.Equal(antes + 1, Trabajos())
+        End Using
+    End Sub
+
+End Class
