@@ -119,4 +119,42 @@ Public Class FacturacionTests
         End Using
     End Sub
 
+    ' A purchase invoice on its own screen (as Doc.Fra opens it for a supplier's delivery note):
+    ' the header is saved, with its number from the purchase series, when the lines are entered.
+    <Fact>
+    Public Sub FacturaDeCompra_GrabaLaCabeceraAlIntroducirConceptos()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            DosAlbaranes(b, "PFAC")
+            Dim f = b.Mostrar(New StrTrazabilidad.FFra With {.EsCompra = True, .CodFra = ""})
+            DirectCast(Base027.Ctl(f, "LTipo"), Label).Text = "C"
+            DirectCast(Base027.Ctl(f, "TTercero"), TextBox).Text = "PFAC"
+            DirectCast(Base027.Ctl(f, "TRefTercero"), TextBox).Text = "P-77"
+            Base027.Clic(Base027.Ctl(f, "BLineas"))
+            Assert.NotEqual("", f.CodFra)
+            Assert.Equal("PFAC", b.Valor("SELECT COD_TERCERO FROM TB_CABFACTC WHERE COD_FACTURA='" & f.CodFra & "'"))
+            Assert.Equal("P-77", b.Valor("SELECT REF_TERCERO FROM TB_CABFACTC WHERE COD_FACTURA='" & f.CodFra & "'"))
+            Assert.True(DirectCast(Base027.Ctl(f, "TabControlPie"), Control).Visible)
+        End Using
+    End Sub
+
+    ' The mistakes the invoicing checks for: a header without third party is not saved, and
+    ' invoicing with no delivery note in the lower list makes no invoice.
+    <Fact>
+    Public Sub SinTerceroOSinAlbaranes_NoSeFactura()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim albs = DosAlbaranes(b, "CERR")
+            Dim f = b.Mostrar(New StrTrazabilidad.FFra With {.EsCompra = False, .CodFra = ""})
+            Base027.Clic(Base027.Ctl(f, "BLineas"))
+            Assert.Equal("", f.CodFra)
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Indique el tercero"))
+            Base027.Clic(Base027.Ctl(m, "VentasFraAgruparAlb"))
+            Dim a = Base027.Abierto("FAlbVAgruparEnFra")
+            Base027.Clic(Base027.Ctl(a, "BFacturar"))
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No hay albaranes para facturar"))
+            Assert.Equal("", b.Valor("SELECT COD_FACTURA FROM TB_PEDIDOS WHERE COD_PEDIDO='" & albs(0) & "'"))
+        End Using
+    End Sub
+
 End Class
