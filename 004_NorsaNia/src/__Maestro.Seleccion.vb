@@ -154,6 +154,16 @@ Partial Public Class __Maestro
             Dim sql As String = SqlSeleccion(If(CampoId = "", "", "{Id},") & "{Codigo}," & mostrar, Condicion, If(Orden = "", mostrar, Orden))
             Return sl.CargarFuncionesSeleccion(CampoId, campoCod, mostrar, Database, sql, ValorDefecto, NoEditable)
         End If
+        Dim lu = TryCast(Combo, DevExpress.XtraEditors.LookUpEditBase)
+        If lu IsNot Nothing Then
+            Dim dt As DataTable = DatosCombo(Condicion, CampoMostrar, False, LineaEnBlanco, Orden)
+            If dt Is Nothing Then Return False
+            lu.Properties.ValueMember = "Codigo"
+            lu.Properties.DisplayMember = "Texto"
+            lu.Properties.DataSource = dt
+            If ValorDefecto <> "" Then lu.EditValue = ValorDefecto
+            Return True
+        End If
         Dim be = TryCast(Combo, DevExpress.XtraEditors.ComboBoxEdit)
         If be Is Nothing Then Throw New ArgumentException("WinRellenaCombo: control no admitido " & Combo.GetType.Name)
         Return WinRellenaCombo(be, LineaEnBlanco, Condicion, CampoMostrar, False, Not NoEditable, ValorDefecto, Orden)

@@ -189,7 +189,7 @@ Namespace StrTrazabilidad
             PaisOri = PaisOri_ : PaisCri = PaisCri_ : PaisMat = PaisMat_ : NrsMat = NrsMat_ : PaisDes = PaisDes_ : NrsDes = NrsDes_
             FechaProduccion = FechaProd : FechaCaducidad = FechaCad
             frmDatosOrigen.LoteOrigen = LoteProd
-            Show()
+            ShowDialog()
             Return True
         End Function
 

@@ -27,7 +27,7 @@ Namespace StrTrazabilidad
             If ConsultaValor(_Sesion.Db, "SELECT COD_TERCERO FROM " & tabla & " WHERE COD_TERCERO=@p0", TCodigo.Text.Trim) IsNot Nothing Then
                 MsgBox("Ya existe el tercero " & TCodigo.Text) : Return False
             End If
-            EjecutarParam(_Sesion.Db, "INSERT INTO " & tabla & " (COD_TERCERO,NOMBRE,RAZON_SOCIAL,NIF,COD_TIPO_DEFECTO,Usuario_Alta,Fecha_Alta) VALUES (@p0,@p1,@p1,@p2,@p3,@p4,@p5)",
+            EjecutarParam(_Sesion.Db, "INSERT INTO " & tabla & " (COD_TERCERO,NOMBRE,RAZON_SOCIAL,NIF,COD_TIPO_DEFECTO,Usuario_Alta,Fecha_Alta,SITUACION) VALUES (@p0,@p1,@p1,@p2,@p3,@p4,@p5,'A')",
                           TCodigo.Text.Trim, TNombre.Text.Trim, TNif.Text.Trim, TTipo.Text.Trim, _ST.Usuario, Now)
             _CodTercero = TCodigo.Text.Trim
             Return True
