@@ -137,6 +137,7 @@ Partial Class FAlbCLista
             TSerie.Text = ModGlobal._ST.Core.ParametroConfiguracion("AlbCListadoSerie")
             '
             StrT.Informes.ListasEnPantalla.CargaMenuListados("AC", InformesMenuItem)
+            _TablaC = Doc.AlbC.Tabla("C") : _TablaL = Doc.AlbC.Tabla("L") : _TablaR = Doc.AlbC.Tabla("R")
             _FormCargado = True
             '
             RellenaLV()
