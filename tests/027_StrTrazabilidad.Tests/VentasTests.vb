@@ -1,0 +1,143 @@
+''' <summary>
+''' Purchases, sales and shipping of 027 through its own screens as the program opens them: the
+''' goods reception wizard (INICIAR:RECEPCION), the new sales order of FMain's Ventas menu, and the
+''' rules and error paths they rest on.
+''' </summary>
+Public Class VentasTests
+
+    Private Shared Sub Terceros(b As Base027)
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO IN ('PRV','CLV')")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('PRV', 'Proveedores', 'P', 'A')")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('CLV', 'Clientes', 'C', 'A')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO IN ('PV1','CV1')")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('PV1', 'Proveedor Uno', 'PRV', 'A')")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('CV1', 'Cliente Uno', 'CLV', 'A')")
+    End Sub
+
+    ' The wizard in supplier mode ("No hay pedido previo") with the supplier typed, then Next.
+    Private Shared Sub Proveedor(f As Form, codigo As String)
+        Base027.Llamar(f, "FRecepcionar_Activated", f, EventArgs.Empty)
+        DirectCast(Base027.Ctl(f, "RaNoHayPedidoPrevio"), RadioButton).Checked = True
+        ' The supplier type as its picker (BOrigenTipoTercero) leaves it, then the supplier.
+        DirectCast(Base027.Ctl(f, "LOrigenTipoTercero"), Control).Text = "PRV"
+        DirectCast(Base027.Ctl(f, "TOrigenTercero"), Control).Text = codigo
+        Base027.Clic(Base027.Ctl(f, "BSiguiente"))
+    End Sub
+
+    ' INICIAR:RECEPCION without a previous order: the supplier PV1, its delivery note ALB-77, then
+    ' the weighing screen (closed at once; its operation is returned). Leaves the order's code in cod.
+    Private Shared Function Recibir(b As Base027, ByRef cod As String) As String
+        Terceros(b)
+        Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
+        b.Sql("DELETE FROM " & tabla & " WHERE COD_TERCERO='PV1'")
+        ' The counter of the purchase orders of the reception's series PA.
+        b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC'")
+        b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PA', 'EMP1', '01', '9999', 7, 0, 1)")
+        Dim pesaje As String = ""
+        b.Dialogos.Respuesta = DialogResult.Yes
+        b.Dialogos.Acciones("FOpPesaje") = Sub(p)
+                                               pesaje = DirectCast(p, StrTrazabilidad.FOpPesaje).Operacion.ToString
+                                               p.Close()
+                                           End Sub
+        b.Dialogos.Acciones("FRecepcionar") = Sub(f)
+                                                  Proveedor(f, "PV1")
+                                                  ' The data tab: the supplier's delivery note number, then Next asks to weigh.
+                                                  DirectCast(Base027.Ctl(f, "TReferencia"), Control).Text = "ALB-77"
+                                                  Base027.Clic(Base027.Ctl(f, "BSiguiente"))
+                                              End Sub
+        StrTrazabilidad.StrT.Operaciones.Recepcion()
+        Base027.Pausa(500)
+        b.Dialogos.Respuesta = DialogResult.OK
+        cod = b.Valor("SELECT COD_PEDIDO FROM " & tabla & " WHERE COD_TERCERO='PV1'")
+        Return pesaje
+    End Function
+
+    <Fact>
+    Public Sub Recepcion_SinPedidoPrevio_CreaElPedidoDelProveedorYPasaAlPesaje()
+        Using b As New Base027
+            Dim cod As String = ""
+            Assert.Equal("Recepcion", Recibir(b, cod))
+            Assert.True(b.Dialogos.Vistos.Any(Function(v) v.Contains("pantalla de pesaje")), String.Join(" / ", b.Dialogos.Vistos))
+            Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
+            Assert.Equal("ALB-77", b.Valor("SELECT REF_TERCERO FROM " & tabla & " WHERE COD_PEDIDO='" & cod & "'"))
+            Assert.Equal("PRV", b.Valor("SELECT TIPO_TERCERO FROM " & tabla & " WHERE COD_PEDIDO='" & cod & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ListaDeCompras_MuestraLaRecepcion_YEditarAbreSuDocumento()
+        Using b As New Base027
+            Dim cod As String = ""
+            Recibir(b, cod)
+            Dim actual As String = "", editado As String = ""
+            b.Dialogos.Acciones("FAlbCEditar") = Sub(e)
+                                                     editado = CStr(Base027.Ctl(e, "_CodigoPedido"))
+                                                     e.Close()
+                                                 End Sub
+            b.Dialogos.Acciones("FAlbCLista") = Sub(f)
+                                                    Base027.Llamar(f, "FAlbCLista_Activated", f, EventArgs.Empty)
+                                                    Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
+                                                    actual = CStr(Base027.Llamar(f, "CodPedidoActual"))
+                                                    Base027.Clic(Base027.Ctl(f, "TSB_Editar"))
+                                                    f.Close()
+                                                End Sub
+            ' As INICIAR:PEDC:LISTA opens it (the list of purchase orders).
+            StrTrazabilidad.StrT.Doc.AlbC.PantallaLista(Nothing, "P")
+            Assert.True(cod = actual, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(cod, editado)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VentasNuevoPedido_DeFMain_GrabaElPedidoDelClienteConDosArticulos()
+        Using b As New Base027
+            Terceros(b)
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('AV1','AV2')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV1', 'Lomo', '', 1)")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV2', 'Panceta', '', 1)")
+            b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo IN ('AV','PV')")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('PV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            ' Ventas › Pedidos › Nuevo pedido: the order window (028 FAlbVEditar) inside FMain.
+            Base027.Clic(m.VentasNuevoPedidoMenuItem)
+            Dim f = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
+            Assert.True(f IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(f._EsPedido)
+            f.LTipoTercero.Text = "CLV"
+            f.TTercero.Text = "CV1"
+            ' The lines button saves the header, then two articles go on the order.
+            Base027.Llamar(f, "BLineas_Click", Base027.Ctl(f, "BLineas"), EventArgs.Empty)
+            Dim cod = f._CodigoPedido
+            Assert.True(cod <> "", String.Join(" / ", b.Dialogos.Vistos))
+            Dim av = b.ST.Core.Empresa.Docs.AlbV
+            Assert.Equal(1, av.GrabarLineaPedido(cod, CodArt:="AV1", UdsPedido:=2, KgsPedido:=10, Precio:=6))
+            Assert.Equal(2, av.GrabarLineaPedido(cod, CodArt:="AV2", UdsPedido:=1, KgsPedido:=4, Precio:=5))
+            f.Close()
+            Dim docs = b.ST.Core.Empresa.Docs
+            Assert.Equal("CV1", b.Valor("SELECT COD_TERCERO FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Recepcion_SinProveedorOConCodigoDesconocido_NoAvanzaNiCreaPedido()
+        Using b As New Base027
+            Terceros(b)
+            Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
+            Dim antes = b.Valor("SELECT COUNT(*) FROM " & tabla)
+            Dim pagina As Integer = -1
+            b.Dialogos.Acciones("FRecepcionar") = Sub(f)
+                                                      Proveedor(f, "")
+                                                      Proveedor(f, "NOEXISTE")
+                                                      pagina = DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedIndex
+                                                      f.Close()
+                                                  End Sub
+            StrTrazabilidad.StrT.Operaciones.Recepcion()
+            Assert.Equal(2, b.Dialogos.Vistos.Where(Function(v) v.Contains("Seleccione antes el pedido o el proveedor")).Count)
+            Assert.Equal(0, pagina)
+            Assert.Equal(antes, b.Valor("SELECT COUNT(*) FROM " & tabla))
+        End Using
+    End Sub
+
+End Class
