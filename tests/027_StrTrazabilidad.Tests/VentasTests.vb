@@ -88,35 +88,73 @@ Public Class VentasTests
         End Using
     End Sub
 
+    ' FMain's Ventas › Pedidos › Nuevo pedido (028 FAlbVEditar inside FMain) for customer CV1: the
+    ' lines button saves the header, then two articles go on the order. Returns its code.
+    Private Shared Function Pedido(b As Base027) As String
+        Terceros(b)
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('AV1','AV2')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV1', 'Lomo', '', 1)")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV2', 'Panceta', '', 1)")
+        b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo IN ('AV','PV')")
+        b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('PV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
+        b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
+        Dim m = b.Mostrar(New LorvaRa.FMain)
+        Base027.Clic(m.VentasNuevoPedidoMenuItem)
+        Dim f = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
+        Assert.True(f IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
+        Assert.True(f._EsPedido)
+        f.LTipoTercero.Text = "CLV"
+        f.TTercero.Text = "CV1"
+        Base027.Llamar(f, "BLineas_Click", Base027.Ctl(f, "BLineas"), EventArgs.Empty)
+        Dim cod = f._CodigoPedido
+        Assert.True(cod <> "", String.Join(" / ", b.Dialogos.Vistos))
+        Dim av = b.ST.Core.Empresa.Docs.AlbV
+        Assert.Equal(1, av.GrabarLineaPedido(cod, CodArt:="AV1", UdsPedido:=2, KgsPedido:=10, Precio:=6))
+        Assert.Equal(2, av.GrabarLineaPedido(cod, CodArt:="AV2", UdsPedido:=1, KgsPedido:=4, Precio:=5))
+        f.Close()
+        Return cod
+    End Function
+
     <Fact>
     Public Sub VentasNuevoPedido_DeFMain_GrabaElPedidoDelClienteConDosArticulos()
         Using b As New Base027
-            Terceros(b)
-            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('AV1','AV2')")
-            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV1', 'Lomo', '', 1)")
-            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV2', 'Panceta', '', 1)")
-            b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo IN ('AV','PV')")
-            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('PV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
-            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
-            Dim m = b.Mostrar(New LorvaRa.FMain)
-            ' Ventas › Pedidos › Nuevo pedido: the order window (028 FAlbVEditar) inside FMain.
-            Base027.Clic(m.VentasNuevoPedidoMenuItem)
-            Dim f = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
-            Assert.True(f IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
-            Assert.True(f._EsPedido)
-            f.LTipoTercero.Text = "CLV"
-            f.TTercero.Text = "CV1"
-            ' The lines button saves the header, then two articles go on the order.
-            Base027.Llamar(f, "BLineas_Click", Base027.Ctl(f, "BLineas"), EventArgs.Empty)
-            Dim cod = f._CodigoPedido
-            Assert.True(cod <> "", String.Join(" / ", b.Dialogos.Vistos))
-            Dim av = b.ST.Core.Empresa.Docs.AlbV
-            Assert.Equal(1, av.GrabarLineaPedido(cod, CodArt:="AV1", UdsPedido:=2, KgsPedido:=10, Precio:=6))
-            Assert.Equal(2, av.GrabarLineaPedido(cod, CodArt:="AV2", UdsPedido:=1, KgsPedido:=4, Precio:=5))
-            f.Close()
+            Dim cod = Pedido(b)
             Dim docs = b.ST.Core.Empresa.Docs
             Assert.Equal("CV1", b.Valor("SELECT COD_TERCERO FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
             Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExpedicionPesaje_DelPedido_AbreElPesajeDeProductoConElPedido()
+        Using b As New Base027
+            Dim cod = Pedido(b)
+            Dim visto As String = ""
+            b.Dialogos.Acciones("FOpPesaje") = Sub(p)
+                                                   Dim op = DirectCast(p, StrTrazabilidad.FOpPesaje)
+                                                   visto = op.Operacion.ToString & " " & op._CodPedidoVenta
+                                                   p.Close()
+                                               End Sub
+            ' As INICIAR:EXPEDICION:PESAJE runs it, with the order's code given.
+            StrTrazabilidad.StrT.Datos.Produccion.ExpedicionPesaje(cod, True)
+            Assert.True("PT " & cod = visto, String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RolDeRecepciones_ListaLasPesadasSinError()
+        Using b As New Base027
+            Dim marcado As Boolean
+            b.Dialogos.Acciones("FElementosLista") = Sub(f)
+                                                         Base027.Llamar(f, "FElementosLista_Activated", f, EventArgs.Empty)
+                                                         marcado = DirectCast(Base027.Ctl(f, "RaUbicaRecepcion"), RadioButton).Checked
+                                                         Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
+                                                         f.Close()
+                                                     End Sub
+            ' As INICIAR:ROL:RC opens it.
+            StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, StrTrazabilidad.FElementosLista.tiposRegistros.Recepcion)
+            Assert.True(marcado)
+            Assert.True(b.Dialogos.Vistos.Count = 0, String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

@@ -394,6 +394,14 @@ CREATE TABLE ELEM_PROC (
 
 CREATE TABLE ELEM_RECEPCION (
     ID varchar(20) NOT NULL,
+    CH_Dividida bit,
+    Fecha_Div datetime,
+    Cod_Acabado varchar(20),
+    FichaDAC varchar(50),
+    Lote2Destino varchar(50),
+    Partida varchar(50),
+    PartidaT varchar(50),
+    TotalContador int,
     Destino varchar(50),
     COD_ARTICULO varchar(20),
     COD_PEDIDO_VENTA varchar(20),
