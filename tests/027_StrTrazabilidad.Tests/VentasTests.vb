@@ -159,6 +159,23 @@ Public Class VentasTests
     End Sub
 
     <Fact>
+    Public Sub Almacen_ListaElStockSinError()
+        Using b As New Base027
+            Dim abierto As Boolean
+            b.Dialogos.Acciones("FAlmacen") = Sub(f)
+                                                  Base027.Llamar(f, "FAlmacen_Activated", f, EventArgs.Empty)
+                                                  Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
+                                                  abierto = True
+                                                  f.Close()
+                                              End Sub
+            ' As INICIAR:ALMACEN opens it.
+            StrTrazabilidad.StrT.Datos.Almacen.PantallaLista(Nothing, "")
+            Assert.True(abierto)
+            Assert.True(b.Dialogos.Vistos.Count = 0, String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Recepcion_SinProveedorOConCodigoDesconocido_NoAvanzaNiCreaPedido()
         Using b As New Base027
             Terceros(b)
