@@ -578,6 +578,9 @@ CREATE TABLE LiqTipos (
 CREATE TABLE Mat_Tipos (
     Tipo varchar(20) NOT NULL,
     Nombre varchar(100),
+    Tabla varchar(50),
+    Articulos varchar(255),
+    PrefijoId varchar(20),
     UsuarioCrea varchar(20),
     FechaCrea datetime,
     UsuarioModifica varchar(20),
@@ -3149,7 +3152,34 @@ CREATE TABLE TB_LISTA_IMPRESION (
 CREATE TABLE TB_MAQUILA (
     ID varchar(20),
     COD_ARTICULO varchar(20),
-    BRUTO decimal(18,4)
+    BRUTO decimal(18,4),
+    COD_TERCERO varchar(20),
+    PARTIDA varchar(20),
+    FECHA datetime,
+    N_ANIMAL int,
+    TARA decimal(18,4),
+    PRECIO_KG decimal(18,4),
+    PRECIO_UD decimal(18,4),
+    DESTINO varchar(20),
+    ID_COMPRA varchar(20),
+    COD_LIQ varchar(20),
+    NETO_MODIF decimal(18,4),
+    NETO_VENTA decimal(18,4),
+    FECHA_TRANSF datetime,
+    TipoMat varchar(20),
+    Guia varchar(50),
+    Explotacion varchar(50),
+    CH_ES_MAQUILA bit,
+    CLASE varchar(20),
+    COD_RANGO varchar(20),
+    RANGO varchar(20),
+    P_CARNE decimal(18,4),
+    P_GRASA decimal(18,4),
+    P_MAGRO decimal(18,4),
+    LoteMatanza varchar(50),
+    PESO_DECOMISO decimal(18,4),
+    OBS_DECOMISO varchar(255),
+    COD_PEDIDO varchar(20)
 );
 
 CREATE TABLE TB_MAQ_INCIDENCIAS (

@@ -18,6 +18,7 @@ Namespace StrTrazabilidad
         Public Sub New(Operacion As TiposOperacion)
             InitializeComponent()
             _Operacion = Operacion
+            LFecha.Text = Format(Now, "d")
         End Sub
 
         Public ReadOnly Property Operacion As TiposOperacion
