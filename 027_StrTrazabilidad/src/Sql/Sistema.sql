@@ -553,6 +553,29 @@ CREATE TABLE T_Empresas (
     PRIMARY KEY (Empresa)
 );
 
+CREATE TABLE L_Paises (
+    Pais varchar(4) NOT NULL,
+    Nombre varchar(50),
+    Moneda varchar(5),
+    CodIsoAlfa varchar(5),
+    CodIsoNum varchar(5),
+    CodAduana varchar(6),
+    Prefijo varchar(10),
+    PrefijoNif varchar(10),
+    PaisOrigen bit,
+    PaisCrianza bit,
+    PaisMatanza bit,
+    PaisDespiece bit,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Pais)
+);
+
 CREATE TABLE T_Modulos (
     IdModulo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Modulo varchar(25) NOT NULL,

@@ -5,7 +5,7 @@ Namespace StrTrazabilidad
         ''' <summary>
         ''' The start of the weighing screen, which the first commit calls for and lacks: this
         '''  workstation's scale in the visor (a piece record for pieces, a box for finished
-        ''' product, else the scale's own kind), its label printer and the articles to weigh.
+        ''' product, else the scale's own kind), its label printer, the lane classifier, the origin and destination, and the states to choose.
         ''' </summary>
         Private Sub FOpPesaje_Load(sender As Object, e As EventArgs) Handles Me.Load
             Try
@@ -14,7 +14,21 @@ Namespace StrTrazabilidad
                 If _Operacion = TiposOperacion.PT Then tipo = CalriRia.__Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.CJ
                 Visor1.IniciarVisor(_ST.Core, tipo)
                 CargarEtiquetas()
-                RellenaArticulos()
+                ' The lane classifier (Modbus) that each weighing asks for its lane, when one is set.
+                _ClasificadorModBusTCP = New StrT.Utilidades.__ClasificadorModBus()
+                _ClasificadorModBusTCP.Iniciar()
+                ' Where the weighed goods come from and go to, as Elemento takes them; the destinations
+                ' in the order of TiposDestinoPesaje (location, transformation type, sales order).
+                If CoOrigen.Items.Count = 0 Then
+                    CoOrigen.Items.AddRange({"Matanza", "Recepcion", "Transformacion", "Reagrupacion"})
+                    CoOrigen.Text = If(_Operacion = TiposOperacion.Recepcion OrElse _Operacion = TiposOperacion.Deposito, "Recepcion", "Transformacion")
+                End If
+                If CoDestino.Items.Count = 0 Then
+                    CoDestino.Items.AddRange({"Almacen", "Transformacion", "Expedicion"})
+                    CoDestino.SelectedIndex = TiposDestinoPesaje.Ubicacion
+                End If
+                ' The states to choose for an article that has none (EstadoActual takes the initial).
+                If CoEstado.Items.Count = 0 Then CoEstado.Items.AddRange({"Fresco", "Congelado"})
             Catch ex As Exception
                 Util.MostrarError(ex)
             End Try
