@@ -78,4 +78,26 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MatanzaPorcinoDelDia_ListaSusCanalesYTotales()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_MAQUILA")
+            b.Sql("INSERT INTO TB_MAQUILA (ID, COD_ARTICULO, BRUTO, TARA, COD_TERCERO, PARTIDA, FECHA, N_ANIMAL) VALUES ('P001', 'CANAL', 95.5, 0.5, 'G01', 'L1', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & ", 1)")
+            b.Sql("INSERT INTO TB_MAQUILA (ID, COD_ARTICULO, BRUTO, TARA, COD_TERCERO, PARTIDA, FECHA, N_ANIMAL) VALUES ('P002', 'CANAL', 101.25, 0.5, 'G01', 'L1', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & ", 2)")
+            b.Sql("INSERT INTO TB_MAQUILA (ID, COD_ARTICULO, BRUTO, TARA, COD_TERCERO, PARTIDA, FECHA, N_ANIMAL) VALUES ('P000', 'CANAL', 90, 0, 'G01', 'L0', " & b.ST.Core.dbE.SQL.A_Fecha(Today.AddDays(-1)) & ", 1)")
+            Dim filas As Integer = -1
+            b.Dialogos.Acciones("FMatanzaPorcino") = Sub(f)
+                                                         filas = DirectCast(Base027.Ctl(f, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView.RowCount
+                                                         f.Close()
+                                                     End Sub
+            ' INICIAR:MATANZA:PORCINO: the list opens on the day's slaughter.
+            Assert.True(StrTrazabilidad.ClMatanzaPorcino.MostrarLista(Nothing, ""))
+            Assert.Equal(2, filas)
+            ' The line weighing refuses to start while no slaughter article is set.
+            b.Dialogos.Vistos.Clear()
+            StrTrazabilidad.ClMatanzaPorcino.MostrarPantallaClasificacion()
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("ArticulosMatanza"))
+        End Using
+    End Sub
+
 End Class
