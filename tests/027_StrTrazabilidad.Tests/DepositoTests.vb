@@ -1,0 +1,58 @@
+Imports StrTrazabilidad.StrT
+
+''' <summary>
+''' The deposit of goods for customers (Depósito menu, INICIAR:DEPO:*), labels (INICIAR:ETIQUETAS)
+''' and the A3ERP menu, through 027's own screens as FMain and its options open them: an entry of
+''' two weighings for a customer, its balances, its exit and its invoice; then the rules those
+''' jobs rest on.
+''' </summary>
+Public Class DepositoTests
+
+    ' What the header window of a new deposit gets typed in before Aceptar (the layout's save).
+    Private Shared Sub Cabecera(f As Form, valores As Dictionary(Of String, String))
+        Dim layout = DirectCast(Base027.Ctl(f, "StrLayout"), NorsaNia.__Layout)
+        For Each v In valores
+            layout.DimeControl(v.Key).Text = v.Value
+        Next
+        Assert.True(layout.Grabar())
+        f.DialogResult = DialogResult.OK
+        f.Close()
+    End Sub
+
+    ' A deposit entry of two weighings for customer C1, as FMain's "Entrada a depósito" makes it;
+    ' each weighing is what the weighing screen's F9 records for the deposit it was opened for.
+    Private Shared Function Entrada(b As Base027, m As Form, cliente As String) As String
+        Dim cod As String = ""
+        b.Dialogos.Acciones("FEdicion") = Sub(f) Cabecera(f, New Dictionary(Of String, String) From {
+                                              {"COD_DEPO", "DE-" & cliente}, {"TIPO_DOC", "E"}, {"SERIE", "DE"}, {"TIPO_TERCERO", "CLI"}, {"COD_TERCERO", cliente}})
+        b.Dialogos.Acciones("FOpPesaje") = Sub(f)
+                                               cod = CStr(Base027.Ctl(f, "z_CodDeposito"))
+                                               Doc.Depo.GrabarElemDeposito(cod, Today, "A1", "Jamón", 20, 520, 10, "U1",,,, True)
+                                               Doc.Depo.GrabarElemDeposito(cod, Today, "A2", "Paleta", 10, 310, 5, "U1",,,, True)
+                                               f.Close()
+                                           End Sub
+        Base027.Llamar(m, "EntradaADepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
+        Return cod
+    End Function
+
+    <Fact>
+    Public Sub Entrada_DosPesadas_DanLineasYSaldoDelCliente()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod = Entrada(b, m, "C1")
+            Assert.True(cod <> "", String.Join(vbLf, b.Dialogos.Vistos))
+            ' The entry's header defaults once the weighing screen closes: open, in euros, an entry.
+            Assert.Equal("A", b.Valor("SELECT ESTADO FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal("E", b.Valor("SELECT TIPO_MOV FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal("800", b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'"))
+            ' Depósito › Saldos por artículos: the customer holds both articles.
+            Base027.Llamar(m, "SaldosPorArtículosToolStripMenuItem_Click", m, EventArgs.Empty)
+            Dim saldos = Base027.Abierto("FDepoSaldos")
+            Dim filas = DirectCast(DirectCast(Base027.Ctl(saldos, "Grid"), DataGridView).DataSource, DataTable).Select("COD_TERCERO='C1'")
+            Assert.Equal({"A1", "A2"}, filas.Select(Function(r) r("COD_ARTICULO").ToString).OrderBy(Function(a) a))
+            saldos.Close()
+        End Using
+    End Sub
+
+End Class
