@@ -55,4 +55,39 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    ' The articles the weighings name (the exit lists elements of known articles).
+    Private Shared Sub Articulos(b As Base027)
+        For Each a In {("A1", "Jamón"), ("A2", "Paleta")}
+            If b.Valor("SELECT COUNT(*) FROM ARTICULOS WHERE COD_ARTICULO='" & a.Item1 & "'") = "0" Then
+                b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('" & a.Item1 & "','" & a.Item2 & "')")
+            End If
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Salida_DeLasDosPesadas_FinalizaLaEntrada()
+        Using b As New Base027
+            Articulos(b)
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod = Entrada(b, m, "C2")
+            ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1.
+            b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
+                                                         DirectCast(Base027.Ctl(f, "LCodTipoTercero"), Control).Text = "CLI"
+                                                         DirectCast(Base027.Ctl(f, "LCodTercero"), Control).Text = "C2"
+                                                         Base027.Clic(Base027.Ctl(f, "BAceptar"))
+                                                         Dim gv = DirectCast(Base027.Ctl(f, "GridView1"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                         Assert.Equal(2, gv.RowCount)
+                                                         gv.SelectRow(0) : gv.SelectRow(1)
+                                                         Base027.Clic(Base027.Ctl(f, "BBajar"))
+                                                         DirectCast(Base027.Ctl(f, "CoUbicacion"), Control).Text = "U1"
+                                                         Base027.Clic(Base027.Ctl(f, "BFinalizar"))
+                                                     End Sub
+            Base027.Llamar(m, "SalidaDeDepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
+            Assert.True("0" = b.Valor("SELECT COUNT(*) FROM TB_DEPO_ELEM WHERE COD_DEPO_E='" & cod & "' AND COD_DEPO_S IS NULL"), String.Join(vbLf, b.Dialogos.Vistos))
+            Dim salida = b.Valor("SELECT MAX(COD_DEPO_S) FROM TB_DEPO_ELEM WHERE COD_DEPO_E='" & cod & "'")
+            Assert.Equal("-800", b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & salida & "'"))
+            Assert.NotEqual("", b.Valor("SELECT FECHA_FIN FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+        End Using
+    End Sub
+
 End Class

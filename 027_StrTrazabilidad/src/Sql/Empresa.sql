@@ -2515,12 +2515,14 @@ CREATE TABLE TB_DEPO_CAB (
     NOMBRE_DESTINAT varchar(100),
     CENTRO_DESTINAT varchar(50),
     NOMBRE_CLIENTE varchar(100),
+    VALOR_FLETE_EUR decimal(18,4),
+    VALOR_KG_EUR decimal(18,4),
+    VALOR_KG_DUA_EUR decimal(18,4),
+    TIPO_EXPEDIDOR varchar(20),
+    EXPEDIDOR varchar(50),
+    NOMBRE_EXPEDIDOR varchar(100),
+    CENTRO_EXPEDIDOR varchar(50),
     PRIMARY KEY (COD_DEPO)
-);
-
-CREATE TABLE TB_DEPO_CAB_PROP (
-    COD_DEPO varchar(20),
-    COD_TERCERO varchar(20)
 );
 
 CREATE TABLE TB_DEPO_CONC (
@@ -4603,6 +4605,15 @@ CREATE VIEW V_TERCEROS_TIPO AS
 SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_TERC_TIPO
 UNION
 SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_CENTROS_TIPO;
+
+-- The owner of each deposit document (the deposit's exit lists its elements by owner): the
+-- owner it was handed to (CodPropietario) once there is one, else the document's party.
+CREATE VIEW TB_DEPO_CAB_PROP AS
+SELECT COD_DEPO,
+       CASE WHEN COALESCE(CodPropietario,'')='' THEN TIPO_TERCERO ELSE TipoPropietario END AS TIPO_TERCERO,
+       CASE WHEN COALESCE(CodPropietario,'')='' THEN COD_TERCERO ELSE CodPropietario END AS COD_TERCERO,
+       CASE WHEN COALESCE(CodPropietario,'')='' THEN COD_CENTRO ELSE CentroPropietario END AS COD_CENTRO
+FROM TB_DEPO_CAB;
 
 -- The deposit's settings of each company and branch (027: series and formats of deposit notes,
 -- read at start by Doc.Depo.DimeElementoConfiguracion; columns of its structure check).
