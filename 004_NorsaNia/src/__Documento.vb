@@ -68,6 +68,17 @@ Public Class __Documento
         End Get
     End Property
 
+    ''' <summary>A new document's header starts with the company, branch and series it was made with, this year and today.</summary>
+    Public Overrides Function WinForm_EdicionRelleno(ff As FEdicion) As Boolean
+        If ff.EsNuevo Then
+            For Each v In {(_cab.CampoEmpresa, _cab.Empresa), (_cab.CampoDelegacion, _cab.Delegacion), (_cab.CampoSerie, _cab.Serie), (_cab.CampoEjercicio, CStr(Today.Year)), (_cab.CampoFecha, Format(Today, "d"))}
+                Dim c = If(String.IsNullOrEmpty(v.Item1) OrElse String.IsNullOrEmpty(v.Item2), Nothing, ff.DimeControl(v.Item1))
+                If c IsNot Nothing AndAlso c.Text = "" Then c.Text = v.Item2
+            Next
+        End If
+        Return MyBase.WinForm_EdicionRelleno(ff)
+    End Function
+
     Public ReadOnly Property Lineas As __Lineas
         Get
             Return _lineas

@@ -24,7 +24,7 @@ Public Class DepositoTests
     Private Shared Function Entrada(b As Base027, m As Form, cliente As String) As String
         Dim cod As String = ""
         b.Dialogos.Acciones("FEdicion") = Sub(f) Cabecera(f, New Dictionary(Of String, String) From {
-                                              {"COD_DEPO", "DE-" & cliente}, {"TIPO_DOC", "E"}, {"SERIE", "DE"}, {"TIPO_TERCERO", "CLI"}, {"COD_TERCERO", cliente}})
+                                              {"COD_DEPO", "DE-" & cliente}, {"TIPO_DOC", "E"}, {"SERIE", "DE"}, {"TIPO_TERCERO", "CLI"}, {"COD_TERCERO", cliente}, {"COD_CENTRO", "1"}})
         b.Dialogos.Acciones("FOpPesaje") = Sub(f)
                                                cod = CStr(Base027.Ctl(f, "z_CodDeposito"))
                                                Doc.Depo.GrabarElemDeposito(cod, Today, "A1", "Jamón", 20, 520, 10, "U1",,,, True)
@@ -55,19 +55,23 @@ Public Class DepositoTests
         End Using
     End Sub
 
-    ' The articles the weighings name (the exit lists elements of known articles).
-    Private Shared Sub Articulos(b As Base027)
-        For Each a In {("A1", "Jamón"), ("A2", "Paleta")}
-            If b.Valor("SELECT COUNT(*) FROM ARTICULOS WHERE COD_ARTICULO='" & a.Item1 & "'") = "0" Then
-                b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('" & a.Item1 & "','" & a.Item2 & "')")
-            End If
+    ' The masters the jobs name, as Mantenimiento leaves them: two articles, customer type CLI and
+    ' customers C1-C4 with their centre 1.
+    Private Shared Sub Maestros(b As Base027)
+        If b.Valor("SELECT COUNT(*) FROM ARTICULOS WHERE COD_ARTICULO='A1'") <> "0" Then Return
+        b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('A1','Jamón')")
+        b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('A2','Paleta')")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('CLI','Clientes','C')")
+        For Each c In {"C1", "C2", "C3", "C4"}
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO) VALUES ('" & c & "','Cliente " & c & "','CLI')")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO,COD_TIPO,COD_CENTRO,NOMBRE) VALUES ('" & c & "','CLI','1','Cliente " & c & "')")
         Next
     End Sub
 
     <Fact>
     Public Sub Salida_DeLasDosPesadas_FinalizaLaEntrada()
         Using b As New Base027
-            Articulos(b)
+            Maestros(b)
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Dim cod = Entrada(b, m, "C2")
             ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1.
@@ -87,6 +91,31 @@ Public Class DepositoTests
             Dim salida = b.Valor("SELECT MAX(COD_DEPO_S) FROM TB_DEPO_ELEM WHERE COD_DEPO_E='" & cod & "'")
             Assert.Equal("-800", b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & salida & "'"))
             Assert.NotEqual("", b.Valor("SELECT FECHA_FIN FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Conceptos_DeLaEntrada_SonLasTarifasDelCliente()
+        Using b As New Base027
+            Maestros(b)
+            ' Depósito › Datos básicos › Conceptos and Tarifas: storage at 0.10 a kilo for C3.
+            b.Sql("INSERT INTO TB_DEPO_CONC_EVDEBEX (CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG) VALUES ('ALM','Almacenaje','1',0.1)")
+            b.Sql("INSERT INTO TB_DEPO_TARIFA (CODIGO,TIPO_TERCERO,COD_TERCERO,COD_CENTRO,PRECIO_KG,DIVISA) VALUES ('ALM','CLI','C3','1',0.1,'EUR')")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod = Entrada(b, m, "C3")
+            ' INICIAR:DEPO:DOCS, the entry's "Conceptos a facturar": the customer's tariffs copied to it.
+            b.Dialogos.Acciones("FDepoDoc") = Sub(f)
+                                                  Dim gv = DirectCast(Base027.Ctl(f, "GridView1"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                  gv.FocusedRowHandle = Enumerable.Range(0, gv.RowCount).First(Function(i) gv.GetDataRow(i)("COD_DEPO").ToString = cod)
+                                                  Base027.Clic(Base027.Ctl(f, "ConceptosAFacturarMenuItem"))
+                                                  f.Close()
+                                              End Sub
+            b.Dialogos.Acciones("FDepoConceptos") = Sub(f)
+                                                        Base027.Clic(Base027.Ctl(f, "BTarifa_1"))
+                                                        f.Close()
+                                                    End Sub
+            Doc.Depo.PantallaLista(Nothing)
+            Assert.Equal("ALM", b.Valor("SELECT CODIGO FROM TB_DEPO_CONC WHERE COD_DEPO='" & cod & "'"))
         End Using
     End Sub
 
