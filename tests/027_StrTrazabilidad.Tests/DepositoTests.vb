@@ -119,4 +119,40 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Etiqueta_DefinidaEnSuLista_SeImprimeEnLaEtiquetadoraDelPuesto()
+        Using b As New Base027
+            ' Workstation 001's TCP label printer, on a port of this test.
+            Dim impresora As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            impresora.Start()
+            b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='" & DirectCast(impresora.LocalEndpoint, Net.IPEndPoint).Port & "' WHERE Puesto='001'")
+            Dim recibido = Threading.Tasks.Task.Run(Function()
+                                                        Using c = impresora.AcceptTcpClient(), r As New IO.StreamReader(c.GetStream())
+                                                            Return r.ReadToEnd()
+                                                        End Using
+                                                    End Function)
+            ' INICIAR:ETIQUETAS › Nuevo: the label G1, a main (generic) one, in 028's label window.
+            b.Dialogos.Acciones("FEtiquetas") = Sub(f)
+                                                    Base027.Clic(DirectCast(Base027.Ctl(f, "Barra"), Control).Controls.Cast(Of Control).First(Function(c) c.Text = "Nuevo"))
+                                                    f.Close()
+                                                End Sub
+            b.Dialogos.Acciones("frmEtiqueta") = Sub(f)
+                                                     DirectCast(Base027.Ctl(f, "TCodigo"), Control).Text = "G1"
+                                                     DirectCast(Base027.Ctl(f, "TNombre"), Control).Text = "Genérica"
+                                                     DirectCast(Base027.Ctl(f, "TContenido"), Control).Text = "^XA^FDLote 7^FS^XZ"
+                                                     DirectCast(Base027.Ctl(f, "ChPrincipal"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                                                     Base027.Llamar(f, "BBI_GrabarCerrar_ItemClick", Nothing, Nothing)
+                                                 End Sub
+            StrT.Etiquetas.PantallaLista(Nothing)
+            Assert.Equal("Genérica", b.Valor("SELECT DESCRIPCION FROM TB_ETIQUETAS WHERE COD_ETIQUETA='G1' AND CH_PRINCIPAL=1"))
+            ' FMain › Ristra de etiquetas genéricas: G1 chosen from the list goes to the printer.
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            b.Dialogos.Acciones("FGridLista") = Sub(f) Base027.Llamar(f, "PulsarAceptar")
+            Base027.Llamar(m, "RistraEtiMenuItem_Click", m, EventArgs.Empty)
+            Assert.True(recibido.Wait(10000), String.Join(vbLf, b.Dialogos.Vistos))
+            Assert.Contains("^FDLote 7^FS", recibido.Result)
+            impresora.Stop()
+        End Using
+    End Sub
+
 End Class

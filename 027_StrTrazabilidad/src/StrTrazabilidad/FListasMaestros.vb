@@ -38,6 +38,8 @@ Namespace StrTrazabilidad
         Public Sub New()
             MyBase.New("Etiquetas", "SELECT COD_ETIQUETA,DESCRIPCION,archivo,Contenido,UltimoUso FROM TB_ETIQUETAS WHERE FechaAnulacion IS NULL ORDER BY COD_ETIQUETA")
             Tabla = "TB_ETIQUETAS"
+            ' A new label is defined in the labels master's own window (028 frmEtiqueta).
+            Nuevo = Function() _ST.Core.Empresa.Etiquetas.WinPantallaNuevo() = DialogResult.OK
         End Sub
     End Class
 
