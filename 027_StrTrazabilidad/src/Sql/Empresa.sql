@@ -55,7 +55,6 @@ CREATE TABLE ARTICULOS (
     RecDesglosar bit,
     FAMILIA varchar(50),
     Nombre varchar(100),
-    RecDesglosar bit,
     Usuario_Crea varchar(20),
     Fecha_Crea datetime,
     UsuarioModifica varchar(20),
@@ -622,7 +621,6 @@ CREATE TABLE ELEM_RECEPCION (
     TaraOrigen decimal(18,4),
     FechaCadCong datetime,
     UsuCrea varchar(20),
-    Lote2Destino varchar(50),
     ProcesoOri varchar(20),
     TaraDestino decimal(18,4),
     TipoTrOri varchar(20),
@@ -633,10 +631,8 @@ CREATE TABLE ELEM_RECEPCION (
     LineaParteDestino int,
     LineaParteOrigen int,
     PUESTO_REV varchar(3),
-    PartidaT varchar(20),
     ProcesoDes varchar(20),
     TipoTrDes varchar(20),
-    TotalContador int,
     USUARIO_REV varchar(20),
     PRIMARY KEY (ID)
 );

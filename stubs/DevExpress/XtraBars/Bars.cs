@@ -596,8 +596,6 @@ namespace DevExpress.XtraBars
             ToolStrip strip = bar == mainMenu ? new MenuStrip { AllowMerge = false } : bar == statusBar ? new StatusStrip { SizingGrip = false } : new ToolStrip { GripStyle = ToolStripGripStyle.Hidden };
             strip.Text = bar.Text; strip.Name = bar.BarName; strip.Visible = bar.Visible; strip.Stretch = true; strip.CanOverflow = true;
             strip.TabStop = false;
-            // A bar is no Windows Forms menu: it is not merged into an MDI parent's MenuStrip (Mono casts every item of a merged menu to ToolStripMenuItem).
-            strip.AllowMerge = false;
             if (bar == statusBar) strip.LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow;
             if (bar.OptionsBar.MultiLine && bar != statusBar) strip.LayoutStyle = ToolStripLayoutStyle.Flow;
             bar.ItemLinks.FillStrip(strip.Items, bar == mainMenu);
