@@ -5632,15 +5632,3 @@ CREATE TABLE S_Perfiles (
     PRIMARY KEY (Perfil)
 );
 
--- Links (documents, files) of a record: DorraLor.__Vinculos, the article card's link button.
-CREATE TABLE UT_Vinculos (
-    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    Documento varchar(25),
-    Numero varchar(30),
-    Ruta text,
-    Tipo varchar(20),
-    Nombre varchar(50),
-    FechaCaducidad datetime,
-    FechaAnulacion datetime,
-    Orden int
-);
