@@ -154,6 +154,13 @@ Partial Public Class __Maestro
             Dim sql As String = SqlSeleccion(If(CampoId = "", "", "{Id},") & "{Codigo}," & mostrar, Condicion, If(Orden = "", mostrar, Orden))
             Return sl.CargarFuncionesSeleccion(CampoId, campoCod, mostrar, Database, sql, ValorDefecto, NoEditable)
         End If
+        Dim dx = TryCast(Combo, DevExpress.XtraEditors.SearchLookUpEdit)
+        If dx IsNot Nothing Then
+            ' A plain search lookup: its list is the code and the field shown, its value the code.
+            Dim mostrar As String = ReemplazaVariablesSql(If(CampoMostrar = "", "{CampoNombre}", CampoMostrar))
+            Dim campoCod As String = If(CamposCodigo.Length > 0, CamposCodigo(CamposCodigo.Length - 1), CampoId)
+            Return DorraLor.ClXtraEditors.SearchLookupEdit.Rellenar(dx, CalculaDT(SqlSeleccion("{Codigo}," & mostrar, Condicion, If(Orden = "", mostrar, Orden))), ValorDefecto, NoEditable, campoCod, mostrar)
+        End If
         Dim lu = TryCast(Combo, DevExpress.XtraEditors.LookUpEditBase)
         If lu IsNot Nothing Then
             Dim dtl As DataTable = DatosCombo(Condicion, CampoMostrar, False, LineaEnBlanco, Orden)

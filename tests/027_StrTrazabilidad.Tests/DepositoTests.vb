@@ -1,0 +1,158 @@
+Imports StrTrazabilidad.StrT
+
+''' <summary>
+''' The deposit of goods for customers (Depósito menu, INICIAR:DEPO:*), labels (INICIAR:ETIQUETAS)
+''' and the A3ERP menu, through 027's own screens as FMain and its options open them: an entry of
+''' two weighings for a customer, its balances, its exit and its invoice; then the rules those
+''' jobs rest on.
+''' </summary>
+Public Class DepositoTests
+
+    ' What the header window of a new deposit gets typed in before Aceptar (the layout's save).
+    Private Shared Sub Cabecera(f As Form, valores As Dictionary(Of String, String))
+        Dim layout = DirectCast(Base027.Ctl(f, "StrLayout"), NorsaNia.__Layout)
+        For Each v In valores
+            layout.DimeControl(v.Key).Text = v.Value
+        Next
+        Assert.True(layout.Grabar())
+        f.DialogResult = DialogResult.OK
+        f.Close()
+    End Sub
+
+    ' A deposit entry of two weighings for customer C1, as FMain's "Entrada a depósito" makes it;
+    ' each weighing is what the weighing screen's F9 records for the deposit it was opened for.
+    Private Shared Function Entrada(b As Base027, m As Form, cliente As String) As String
+        Dim cod As String = ""
+        b.Dialogos.Acciones("FEdicion") = Sub(f) Cabecera(f, New Dictionary(Of String, String) From {
+                                              {"COD_DEPO", "DE-" & cliente}, {"TIPO_DOC", "E"}, {"SERIE", "DE"}, {"TIPO_TERCERO", "CLI"}, {"COD_TERCERO", cliente}, {"COD_CENTRO", "1"}})
+        b.Dialogos.Acciones("FOpPesaje") = Sub(f)
+                                               cod = CStr(Base027.Ctl(f, "z_CodDeposito"))
+                                               Doc.Depo.GrabarElemDeposito(cod, Today, "A1", "Jamón", 20, 520, 10, "U1",,,, True)
+                                               Doc.Depo.GrabarElemDeposito(cod, Today, "A2", "Paleta", 10, 310, 5, "U1",,,, True)
+                                               f.Close()
+                                           End Sub
+        Base027.Llamar(m, "EntradaADepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
+        Return cod
+    End Function
+
+    <Fact>
+    Public Sub Entrada_DosPesadas_DanLineasYSaldoDelCliente()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod = Entrada(b, m, "C1")
+            Assert.True(cod <> "", String.Join(vbLf, b.Dialogos.Vistos))
+            ' The entry's header defaults once the weighing screen closes: open, in euros, an entry.
+            Assert.Equal("A", b.Valor("SELECT ESTADO FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal("E", b.Valor("SELECT TIPO_MOV FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal("800", b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'"))
+            ' Depósito › Saldos por artículos: the customer holds both articles.
+            Base027.Llamar(m, "SaldosPorArtículosToolStripMenuItem_Click", m, EventArgs.Empty)
+            Dim saldos = Base027.Abierto("FDepoSaldos")
+            Dim filas = DirectCast(DirectCast(Base027.Ctl(saldos, "Grid"), DataGridView).DataSource, DataTable).Select("COD_TERCERO='C1'")
+            Assert.Equal({"A1", "A2"}, filas.Select(Function(r) r("COD_ARTICULO").ToString).OrderBy(Function(a) a))
+            saldos.Close()
+        End Using
+    End Sub
+
+    ' The masters the jobs name, as Mantenimiento leaves them: two articles, customer type CLI and
+    ' customers C1-C4 with their centre 1.
+    Private Shared Sub Maestros(b As Base027)
+        If b.Valor("SELECT COUNT(*) FROM ARTICULOS WHERE COD_ARTICULO='A1'") <> "0" Then Return
+        b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('A1','Jamón')")
+        b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('A2','Paleta')")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('CLI','Clientes','C')")
+        For Each c In {"C1", "C2", "C3", "C4"}
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO) VALUES ('" & c & "','Cliente " & c & "','CLI')")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO,COD_TIPO,COD_CENTRO,NOMBRE) VALUES ('" & c & "','CLI','1','Cliente " & c & "')")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Salida_DeLasDosPesadas_FinalizaLaEntrada()
+        Using b As New Base027
+            Maestros(b)
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod = Entrada(b, m, "C2")
+            ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1.
+            b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
+                                                         DirectCast(Base027.Ctl(f, "LCodTipoTercero"), Control).Text = "CLI"
+                                                         DirectCast(Base027.Ctl(f, "LCodTercero"), Control).Text = "C2"
+                                                         Base027.Clic(Base027.Ctl(f, "BAceptar"))
+                                                         Dim gv = DirectCast(Base027.Ctl(f, "GridView1"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                         Assert.Equal(2, gv.RowCount)
+                                                         gv.SelectRow(0) : gv.SelectRow(1)
+                                                         Base027.Clic(Base027.Ctl(f, "BBajar"))
+                                                         DirectCast(Base027.Ctl(f, "CoUbicacion"), Control).Text = "U1"
+                                                         Base027.Clic(Base027.Ctl(f, "BFinalizar"))
+                                                     End Sub
+            Base027.Llamar(m, "SalidaDeDepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
+            Assert.True("0" = b.Valor("SELECT COUNT(*) FROM TB_DEPO_ELEM WHERE COD_DEPO_E='" & cod & "' AND COD_DEPO_S IS NULL"), String.Join(vbLf, b.Dialogos.Vistos))
+            Dim salida = b.Valor("SELECT MAX(COD_DEPO_S) FROM TB_DEPO_ELEM WHERE COD_DEPO_E='" & cod & "'")
+            Assert.Equal("-800", b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & salida & "'"))
+            Assert.NotEqual("", b.Valor("SELECT FECHA_FIN FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Conceptos_DeLaEntrada_SonLasTarifasDelCliente()
+        Using b As New Base027
+            Maestros(b)
+            ' Depósito › Datos básicos › Conceptos and Tarifas: storage at 0.10 a kilo for C3.
+            b.Sql("INSERT INTO TB_DEPO_CONC_EVDEBEX (CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG) VALUES ('ALM','Almacenaje','1',0.1)")
+            b.Sql("INSERT INTO TB_DEPO_TARIFA (CODIGO,TIPO_TERCERO,COD_TERCERO,COD_CENTRO,PRECIO_KG,DIVISA) VALUES ('ALM','CLI','C3','1',0.1,'EUR')")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod = Entrada(b, m, "C3")
+            ' INICIAR:DEPO:DOCS, the entry's "Conceptos a facturar": the customer's tariffs copied to it.
+            b.Dialogos.Acciones("FDepoDoc") = Sub(f)
+                                                  Dim gv = DirectCast(Base027.Ctl(f, "GridView1"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                  gv.FocusedRowHandle = Enumerable.Range(0, gv.RowCount).First(Function(i) gv.GetDataRow(i)("COD_DEPO").ToString = cod)
+                                                  Base027.Clic(Base027.Ctl(f, "ConceptosAFacturarMenuItem"))
+                                                  f.Close()
+                                              End Sub
+            b.Dialogos.Acciones("FDepoConceptos") = Sub(f)
+                                                        Base027.Clic(Base027.Ctl(f, "BTarifa_1"))
+                                                        f.Close()
+                                                    End Sub
+            Doc.Depo.PantallaLista(Nothing)
+            Assert.Equal("ALM", b.Valor("SELECT CODIGO FROM TB_DEPO_CONC WHERE COD_DEPO='" & cod & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Etiqueta_DefinidaEnSuLista_SeImprimeEnLaEtiquetadoraDelPuesto()
+        Using b As New Base027
+            ' Workstation 001's TCP label printer, on a port of this test.
+            Dim impresora As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            impresora.Start()
+            b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='" & DirectCast(impresora.LocalEndpoint, Net.IPEndPoint).Port & "' WHERE Puesto='001'")
+            Dim recibido = Threading.Tasks.Task.Run(Function()
+                                                        Using c = impresora.AcceptTcpClient(), r As New IO.StreamReader(c.GetStream())
+                                                            Return r.ReadToEnd()
+                                                        End Using
+                                                    End Function)
+            ' INICIAR:ETIQUETAS › Nuevo: the label G1, a main (generic) one, in 028's label window.
+            b.Dialogos.Acciones("FEtiquetas") = Sub(f)
+                                                    Base027.Clic(DirectCast(Base027.Ctl(f, "Barra"), Control).Controls.Cast(Of Control).First(Function(c) c.Text = "Nuevo"))
+                                                    f.Close()
+                                                End Sub
+            b.Dialogos.Acciones("frmEtiqueta") = Sub(f)
+                                                     DirectCast(Base027.Ctl(f, "TCodigo"), Control).Text = "G1"
+                                                     DirectCast(Base027.Ctl(f, "TNombre"), Control).Text = "Genérica"
+                                                     DirectCast(Base027.Ctl(f, "TContenido"), Control).Text = "^XA^FDLote 7^FS^XZ"
+                                                     DirectCast(Base027.Ctl(f, "ChPrincipal"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                                                     Base027.Llamar(f, "BBI_GrabarCerrar_ItemClick", Nothing, Nothing)
+                                                 End Sub
+            StrT.Etiquetas.PantallaLista(Nothing)
+            Assert.Equal("Genérica", b.Valor("SELECT DESCRIPCION FROM TB_ETIQUETAS WHERE COD_ETIQUETA='G1' AND CH_PRINCIPAL=1"))
+            ' FMain › Ristra de etiquetas genéricas: G1 chosen from the list goes to the printer.
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            b.Dialogos.Acciones("FGridLista") = Sub(f) Base027.Llamar(f, "PulsarAceptar")
+            Base027.Llamar(m, "RistraEtiMenuItem_Click", m, EventArgs.Empty)
+            Assert.True(recibido.Wait(10000), String.Join(vbLf, b.Dialogos.Vistos))
+            Assert.Contains("^FDLote 7^FS", recibido.Result)
+            impresora.Stop()
+        End Using
+    End Sub
+
+End Class
