@@ -746,32 +746,3 @@ CREATE TABLE D_Filtros (
     Orden int,
     PRIMARY KEY (Id)
 );
-
-CREATE TABLE L_Paises (
-    Pais varchar(4) NOT NULL PRIMARY KEY,
-    Nombre varchar(50),
-    Moneda varchar(5),
-    CodIsoAlfa varchar(5),
-    CodIsoNum varchar(5),
-    CodAduana varchar(6),
-    PaisOrigen bit,
-    PaisCrianza bit,
-    PaisMatanza bit,
-    PaisDespiece bit,
-    Prefijo varchar(6),
-    CodPaisOrigen varchar(3),
-    PrefijoNif varchar(6),
-    Ingles varchar(50),
-    Frances varchar(50),
-    Portugues varchar(50),
-    Aleman varchar(50),
-    Ruso nvarchar(50),
-    Chino nvarchar(50),
-    UsuarioCrea varchar(20),
-    FechaCrea datetime,
-    UsuarioModifica varchar(20),
-    FechaModifica datetime,
-    UsuarioAnulacion varchar(20),
-    FechaAnulacion datetime,
-    Observacion text
-);
