@@ -126,6 +126,31 @@ Public Class VentasTests
     End Sub
 
     <Fact>
+    Public Sub ListaDePedidosDeVenta_MuestraElPedido_YEditarLoAbre()
+        Using b As New Base027
+            Dim cod = Pedido(b)
+            Dim actual As String = "", editado As String = ""
+            b.Dialogos.Acciones("FAlbVEditar") = Sub(e)
+                                                     editado = DirectCast(e, CalriRia.FAlbVEditar)._CodigoPedido
+                                                     e.Close()
+                                                 End Sub
+            b.Dialogos.Acciones("FAlbVLista") = Sub(f)
+                                                    ' The lines tab and back to the headers refill the list.
+                                                    Dim t = Base027.Ctl(f, "XtraTabControl1")
+                                                    t.SelectedTabPageIndex = 1
+                                                    t.SelectedTabPageIndex = 0
+                                                    actual = CStr(Base027.Llamar(f, "DimeCodPedidoActual", False))
+                                                    Base027.Clic(Base027.Ctl(f, "EditarMenuItem"))
+                                                    f.Close()
+                                                End Sub
+            ' As INICIAR:PEDV:LISTA opens it.
+            StrTrazabilidad.StrT.Doc.PedV.PantallaLista(Nothing, "")
+            Assert.True(cod = actual, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(cod, editado)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExpedicionPesaje_DelPedido_AbreElPesajeDeProductoConElPedido()
         Using b As New Base027
             Dim cod = Pedido(b)
