@@ -201,6 +201,19 @@ Public Class VentasTests
     End Sub
 
     <Fact>
+    Public Sub Trazabilidad_DeFMain_AbreLaListaDeElementosSinError()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            b.Dialogos.Vistos.Clear()
+            ' Almacén › Trazabilidad: the elements by lot, origin and dates (FTrazabilidad inside FMain).
+            Base027.Clic(m.TrazabilidadMenuItem)
+            Base027.Pausa()
+            Assert.NotNull(Base027.Abierto("FTrazabilidad"))
+            Assert.True(b.Dialogos.Vistos.Count = 0, String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Recepcion_SinProveedorOConCodigoDesconocido_NoAvanzaNiCreaPedido()
         Using b As New Base027
             Terceros(b)

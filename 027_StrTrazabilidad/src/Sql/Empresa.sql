@@ -395,6 +395,7 @@ CREATE TABLE ELEM_PROC (
 CREATE TABLE ELEM_RECEPCION (
     ID varchar(20) NOT NULL,
     CH_Dividida bit,
+    SERIE_PR varchar(20),
     Fecha_Div datetime,
     Cod_Acabado varchar(20),
     FichaDAC varchar(50),
