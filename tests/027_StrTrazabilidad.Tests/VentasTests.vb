@@ -95,6 +95,9 @@ Public Class VentasTests
         b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('AV1','AV2')")
         b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV1', 'Lomo', '', 1)")
         b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV2', 'Panceta', '', 1)")
+        Dim docs = b.ST.Core.Empresa.Docs
+        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CV1')")
+        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CV1'")
         b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo IN ('AV','PV')")
         b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('PV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
         b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
