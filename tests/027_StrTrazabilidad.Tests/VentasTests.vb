@@ -24,9 +24,24 @@ Public Class VentasTests
         Base027.Clic(Base027.Ctl(f, "BSiguiente"))
     End Sub
 
+    ' The weighing screen reads 027's My.Settings (its web service address). Under Mono the first
+    ' read reloads the configuration from the running .exe's .config, which for the program is its
+    ' own but here is the test runner's: this assembly's appSettings (the SQL Server stand-in's
+    ' provider) are read first and put back, so later connections of other tests still find them.
+    Private Shared Sub AjustesCargados()
+        Dim antes As New Specialized.NameValueCollection(Configuration.ConfigurationManager.AppSettings)
+        Dim ajustes = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("My.MySettings")
+        ajustes.GetProperty("StrTrazabilidad_WS_STR_WS_StrDatos").GetValue(ajustes.GetProperty("Default").GetValue(Nothing))
+        Dim ahora = Configuration.ConfigurationManager.AppSettings
+        For Each k As String In antes
+            If ahora(k) <> antes(k) Then ahora.Set(k, antes(k))
+        Next
+    End Sub
+
     ' INICIAR:RECEPCION without a previous order: the supplier PV1, its delivery note ALB-77, then
     ' the weighing screen (closed at once; its operation is returned). Leaves the order's code in cod.
     Private Shared Function Recibir(b As Base027, ByRef cod As String) As String
+        AjustesCargados()
         Terceros(b)
         Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
         b.Sql("DELETE FROM " & tabla & " WHERE COD_TERCERO='PV1'")
@@ -95,6 +110,9 @@ Public Class VentasTests
         b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('AV1','AV2')")
         b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV1', 'Lomo', '', 1)")
         b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV2', 'Panceta', '', 1)")
+        Dim docs = b.ST.Core.Empresa.Docs
+        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CV1')")
+        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CV1'")
         b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo IN ('AV','PV')")
         b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('PV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
         b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
@@ -126,9 +144,35 @@ Public Class VentasTests
     End Sub
 
     <Fact>
+    Public Sub ListaDePedidosDeVenta_MuestraElPedido_YEditarLoAbre()
+        Using b As New Base027
+            Dim cod = Pedido(b)
+            Dim actual As String = "", editado As String = ""
+            b.Dialogos.Acciones("FAlbVEditar") = Sub(e)
+                                                     editado = DirectCast(e, CalriRia.FAlbVEditar)._CodigoPedido
+                                                     e.Close()
+                                                 End Sub
+            b.Dialogos.Acciones("FAlbVLista") = Sub(f)
+                                                    ' The lines tab and back to the headers refill the list.
+                                                    Dim t = Base027.Ctl(f, "XtraTabControl1")
+                                                    t.SelectedTabPageIndex = 1
+                                                    t.SelectedTabPageIndex = 0
+                                                    actual = CStr(Base027.Llamar(f, "DimeCodPedidoActual", False))
+                                                    Base027.Clic(Base027.Ctl(f, "EditarMenuItem"))
+                                                    f.Close()
+                                                End Sub
+            ' As INICIAR:PEDV:LISTA opens it.
+            StrTrazabilidad.StrT.Doc.PedV.PantallaLista(Nothing, "")
+            Assert.True(cod = actual, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(cod, editado)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExpedicionPesaje_DelPedido_AbreElPesajeDeProductoConElPedido()
         Using b As New Base027
             Dim cod = Pedido(b)
+            AjustesCargados()
             Dim visto As String = ""
             b.Dialogos.Acciones("FOpPesaje") = Sub(p)
                                                    Dim op = DirectCast(p, StrTrazabilidad.FOpPesaje)
@@ -171,6 +215,19 @@ Public Class VentasTests
             ' As INICIAR:ALMACEN opens it.
             StrTrazabilidad.StrT.Datos.Almacen.PantallaLista(Nothing, "")
             Assert.True(abierto)
+            Assert.True(b.Dialogos.Vistos.Count = 0, String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Trazabilidad_DeFMain_AbreLaListaDeElementosSinError()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            b.Dialogos.Vistos.Clear()
+            ' Almacén › Trazabilidad: the elements by lot, origin and dates (FTrazabilidad inside FMain).
+            Base027.Clic(m.TrazabilidadMenuItem)
+            Base027.Pausa()
+            Assert.NotNull(Base027.Abierto("FTrazabilidad"))
             Assert.True(b.Dialogos.Vistos.Count = 0, String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
