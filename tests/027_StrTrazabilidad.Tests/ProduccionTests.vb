@@ -100,4 +100,55 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PartidaDeVacuno_ConDosAnimales_DesdeLaListaDePartidas()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='GAN'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('GAN', 'Ganaderos', 'P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='G01'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE) VALUES ('G01', 'Ganadero 1')")
+            ' The lots' counter, as the answer "X-0" to the program's question for a missing one makes it.
+            b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='MP'")
+            b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('MP', 'EMP1', '01', '" & Today.Year & "', 'MV', 0)")
+            Dim lineas As Integer = 0
+            Dim linea As Action(Of Form) = Sub(l)
+                                               lineas += 1
+                                               DirectCast(Base027.Ctl(l, "TCrotal"), TextBox).Text = "ES00000000" & lineas
+                                               DirectCast(Base027.Ctl(l, "TSexo"), TextBox).Text = "M"
+                                               Base027.Clic(Base027.Ctl(l, "TSB_Grabar"))
+                                           End Sub
+            b.Dialogos.Acciones("FMatVPartidas") =
+                Sub(lista)
+                    b.Dialogos.Acciones("FMatVPartida") =
+                        Sub(p)
+                            Dim nuevo = Base027.Ctl(p, "TSB_Nuevo")
+                            ' An animal before the lot is saved is refused.
+                            Base027.Clic(nuevo)
+                            DirectCast(Base027.Ctl(p, "TTercero"), TextBox).Text = "G01"
+                            DirectCast(Base027.Ctl(p, "LTipoTercero"), Label).Text = "GAN"
+                            DirectCast(Base027.Ctl(p, "TGuia"), TextBox).Text = "GUIA-7"
+                            Base027.Clic(Base027.Ctl(p, "TSB_Grabar"))
+                            b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(l)
+                                                                           b.Dialogos.Acciones("FMatVPartidaLinea") = linea
+                                                                           linea(l)
+                                                                       End Sub
+                            Base027.Clic(nuevo)
+                            Base027.Clic(nuevo)
+                            Base027.Clic(Base027.Ctl(p, "TSB_Cancelar"))
+                        End Sub
+                    Base027.Clic(Base027.Ctl(lista, "TSB_Nuevo"))
+                    lineas *= 10
+                    lineas += DirectCast(Base027.Ctl(lista, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView.RowCount
+                    lista.Close()
+                End Sub
+            ' Operaciones > Registro de partidas de sacrificio (BMatVPartidas): the lots list.
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Grabe antes la partida"))
+            Assert.Equal(21, lineas)
+            Dim id = b.Valor("SELECT MAX(Id) FROM MV_Partidas WHERE CodTercero='G01'")
+            Assert.Equal("GUIA-7", b.Valor("SELECT Guia FROM MV_Partidas WHERE Id=" & id))
+            Assert.Equal("ES000000001,ES000000002", b.Valor("SELECT GROUP_CONCAT(Crotal) FROM (SELECT Crotal FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)"))
+        End Using
+    End Sub
+
 End Class

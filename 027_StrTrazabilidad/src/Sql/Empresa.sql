@@ -884,7 +884,7 @@ CREATE TABLE MRP_Stock (
 );
 
 CREATE TABLE MV_Partidas (
-    Id int NOT NULL,
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Empresa varchar(4),
     Delegacion varchar(2),
     Ejercicio varchar(4),
@@ -947,8 +947,7 @@ CREATE TABLE MV_Partidas (
     TtePrecio float,
     TteImporte float,
     IdMatOrigen int,
-    Matadero varchar(20),
-    PRIMARY KEY (Id)
+    Matadero varchar(20)
 );
 
 CREATE TABLE MV_PartidasLin (
@@ -1061,6 +1060,101 @@ CREATE TABLE MV_PartidasLin (
     Bruto1 float,
     Bruto2 float,
     PRIMARY KEY (Id, Linea)
+);
+
+CREATE TABLE MV_ClasifEdad (
+    Tipo varchar(15) NOT NULL,
+    Linea int NOT NULL,
+    Codigo varchar(5),
+    Nombre varchar(50),
+    Sexo varchar(2),
+    Pais varchar(3),
+    MesesHasta int,
+    Observacion text,
+    CodArticulo varchar(7),
+    X_Sexo varchar(2),
+    PRIMARY KEY (Tipo, Linea)
+);
+
+CREATE TABLE MV_Sexos (
+    Sexo varchar(2) NOT NULL,
+    Descripcion varchar(50),
+    Simogan varchar(2),
+    PRIMARY KEY (Sexo)
+);
+
+CREATE TABLE MV_Razas (
+    Raza varchar(4) NOT NULL,
+    Descripcion varchar(50),
+    Simogan varchar(4),
+    PRIMARY KEY (Raza)
+);
+
+CREATE TABLE MV_Estados (
+    Estado varchar(10) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    PRIMARY KEY (Estado)
+);
+
+CREATE TABLE MV_EstadoVet (
+    Estado varchar(3) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    PRIMARY KEY (Estado)
+);
+
+CREATE TABLE MV_TiposClasificacion (
+    Tipo varchar(15) NOT NULL,
+    Nombre varchar(50),
+    Observacion text,
+    PRIMARY KEY (Tipo)
+);
+
+CREATE TABLE MV_Clasificacion (
+    Tipo varchar(15) NOT NULL,
+    Codigo varchar(5) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    Observacion text,
+    PRIMARY KEY (Tipo, Codigo)
+);
+
+CREATE TABLE MV_ClasificacionInterna (
+    Tipo varchar(15) NOT NULL,
+    Codigo varchar(5) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    Observacion text,
+    PRIMARY KEY (Tipo, Codigo)
+);
+
+CREATE TABLE MV_ClasifGrasa (
+    Tipo varchar(15) NOT NULL,
+    Codigo varchar(5) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    Observacion text,
+    PRIMARY KEY (Tipo, Codigo)
+);
+
+CREATE TABLE MV_ClasifColor (
+    Tipo varchar(15) NOT NULL,
+    Codigo varchar(5) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    Observacion text,
+    PRIMARY KEY (Tipo, Codigo)
+);
+
+CREATE TABLE MV_Incidencias (
+    Id int NOT NULL,
+    Linea int NOT NULL,
+    Incidencia varchar(15) NOT NULL,
+    Descripcion varchar(50),
+    Observacion text,
+    NetoDecomisado float,
+    PRIMARY KEY (Id, Linea, Incidencia)
 );
 
 CREATE TABLE MV_Calidad (

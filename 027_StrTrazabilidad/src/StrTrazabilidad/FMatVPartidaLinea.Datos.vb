@@ -35,6 +35,11 @@ Namespace StrTrazabilidad
         ''' <summary>Saves the animal's data of the line (z_Partida, z_Linea); True when the row was written.</summary>
         Private Function PulsarGrabar() As Boolean
             Try
+                ' A new line is first written as the program writes one (GrabarNuevaLinea), then saved below.
+                If _EsNueva Then
+                    If Not StrT.Doc.MatV.Partidas.GrabarNuevaLinea(z_Partida, z_Linea, TCrotal.Text, TCrotal2.Text, TCodArticulo.Text, TFechaNacimiento.Text, TSexo.Text, TRaza.Text, TCrotalMadre.Text, TPaisOri.Text, TExplotacionNacimiento.Text, TPaisCri.Text, 0, CoSeguro.Text, "", "", "", "", "", 0, 0, TObservacion.Text) Then Return False
+                    _EsNueva = False
+                End If
                 Dim q = _Sesion.Db.SQL
                 Dim Sql As String = "UPDATE MV_PartidasLin SET Crotal=" & q.PonComillas(TCrotal.Text) &
                     ",Crotal2=" & q.PonComillas(TCrotal2.Text) & ",CrotalMadre=" & q.PonComillas(TCrotalMadre.Text) &

@@ -1,0 +1,45 @@
+Namespace StrTrazabilidad
+
+    Partial Public Class FMatVPartida
+
+        ''' <summary>
+        ''' The lot card's start and buttons, which the first commit joins to nothing: a lot given in
+        ''' z_Id is read in, a new one starts on today's date; Grabar makes the header of a new lot
+        ''' (numbered in its series) and saves the card, and the card stays open for its animals;
+        ''' Nuevo adds an animal line to the saved lot; Cancelar closes, OK once a lot is saved.
+        ''' </summary>
+        Private Sub FMatVPartida_Load(sender As Object, e As EventArgs) Handles Me.Load
+            If z_Id <> 0 Then
+                RellenaPartida()
+            ElseIf Not IsDate(TFecha.Text) Then
+                TFecha.Text = Format(Today, "d")
+            End If
+        End Sub
+
+        Private Sub TSB_Grabar_Click(sender As Object, e As EventArgs) Handles TSB_Grabar.Click
+            Try
+                If z_Id = 0 Then
+                    If Not IsDate(TFecha.Text) Then MsgBox("Fecha incorrecta") : Return
+                    z_Id = CalriRia.__Core.__Empresa.__MatV.__Partidas.__GrabarNuevaCabecera(_ST.Core, TGuia.Text, CDate(TFecha.Text), TExplotacion.Text, LTipoTercero.Text, TTercero.Text, TCentro.Text, TObservacion.Text, If(TSerie.Text = "", "MV", TSerie.Text), 0, TMatadero.Text)
+                    If z_Id = 0 Then Return
+                    TId.Text = z_Id.ToString
+                End If
+                PulsarGrabar()
+            Catch ex As Exception
+                SW.Util.MostrarError(ex, "")
+            End Try
+        End Sub
+
+        Private Sub TSB_Nuevo_Click(sender As Object, e As EventArgs) Handles TSB_Nuevo.Click
+            If z_Id = 0 Then MsgBox("Grabe antes la partida") : Return
+            StrT.Doc.MatV.Partidas.PantallaNuevaLinea(z_Id)
+        End Sub
+
+        Private Sub TSB_Cancelar_Click(sender As Object, e As EventArgs) Handles TSB_Cancelar.Click
+            DialogResult = If(z_Id <> 0, DialogResult.OK, DialogResult.Cancel)
+            Close()
+        End Sub
+
+    End Class
+
+End Namespace
