@@ -1302,7 +1302,12 @@ CREATE TABLE PR_Productividad (
     CodArticulo varchar(20),
     Familia varchar(50),
     Ud varchar(50),
-    Peso decimal(18,4)
+    Peso decimal(18,4),
+    IdElemento varchar(20),
+    IdSesion varchar(50),
+    Perfil varchar(20),
+    Puesto varchar(3),
+    Proceso varchar(20)
 );
 
 CREATE TABLE P_InventarioCajas (
