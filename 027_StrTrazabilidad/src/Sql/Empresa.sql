@@ -999,6 +999,280 @@ CREATE TABLE MRP_Stock (
     Ud varchar(50)
 );
 
+CREATE TABLE MV_Partidas (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Empresa varchar(4),
+    Delegacion varchar(2),
+    Ejercicio varchar(4),
+    Serie varchar(2),
+    Numero int,
+    Fecha datetime,
+    Explotacion varchar(15),
+    Guia varchar(30),
+    TipoTercero varchar(2),
+    CodTercero varchar(12),
+    CodCentro varchar(8),
+    Estado varchar(1),
+    FechaCierre datetime,
+    FechaExportacion datetime,
+    UsuarioExportacion varchar(10),
+    FechaAnulacion datetime,
+    UsuarioAnulacion varchar(10),
+    MotivoAnulacion varchar(50),
+    N_Animales int,
+    FechaCrea datetime,
+    UsuarioCrea varchar(10),
+    Observacion text,
+    TipoLiquidacion varchar(15),
+    FechaLiquidacion datetime,
+    UsuarioLiquidacion varchar(10),
+    EmpresaMatadero varchar(4),
+    FraVMatanza varchar(25),
+    FraCCueros varchar(25),
+    FraCSubproductos varchar(25),
+    EsMaquila bit,
+    RealizarCompra bit,
+    TipoLiquidacionC varchar(15),
+    FechaLiquidacionC datetime,
+    UsuarioLiquidacionC varchar(10),
+    EntradorTipo varchar(2),
+    EntradorCodigo varchar(12),
+    EntradorCentro varchar(8),
+    EmpresaCompra varchar(4),
+    FraCCanales varchar(25),
+    FraVCanales varchar(25),
+    FraCMatanza varchar(25),
+    FraVCueros varchar(25),
+    FraVSubproductos varchar(25),
+    PesoNeto_SD float,
+    NetoDecomisado float,
+    PesoNeto float,
+    PesoNetoConOreo float,
+    TteTipo varchar(2),
+    TteCodigo varchar(12),
+    TteCentro varchar(8),
+    TteConductor varchar(50),
+    TteConductorNif varchar(15),
+    TteMatricula varchar(15),
+    TtePrecintoRemolque varchar(15),
+    TteMatriculaRemolque varchar(15),
+    TteObservacion text,
+    CodigoAutorizacion varchar(15),
+    Comercial varchar(5),
+    TteUnidades int,
+    TtePrecio float,
+    TteImporte float,
+    IdMatOrigen int,
+    Matadero varchar(20)
+);
+
+CREATE TABLE MV_PartidasLin (
+    Id int NOT NULL,
+    Linea int NOT NULL,
+    Crotal varchar(15),
+    Crotal2 varchar(15),
+    CodArticulo varchar(7),
+    FechaNacimiento datetime,
+    Sexo varchar(2),
+    Raza varchar(4),
+    CrotalMadre varchar(15),
+    PaisOri varchar(3),
+    ExplotacionNacimiento varchar(15),
+    CodTerceroNacimiento varchar(12),
+    UltimaExplotacion varchar(15),
+    CodTerceroUltimaExpl varchar(12),
+    PaisCri varchar(3),
+    FechaCrea datetime,
+    UsuarioCrea varchar(10),
+    Observacion text,
+    FechaMatanza datetime,
+    OrdenMatanza int,
+    Precinto1 int,
+    Precinto2 int,
+    Precinto3 int,
+    FechaClasificacion datetime,
+    FechaClasificacion_SH datetime,
+    UsuarioClasificacion varchar(10),
+    TipoClasificacion varchar(15),
+    Clasificacion varchar(10),
+    ClasifColor varchar(5),
+    EdadDias int,
+    EdadMeses float,
+    ClasifEdad varchar(5),
+    LinClasifEdad int,
+    Tara float,
+    PesoBruto float,
+    PesoNeto_SD float,
+    NetoDecomisado float,
+    PesoNeto float,
+    PorcOreo float,
+    PesoNetoConOreo float,
+    IdElem varchar(13),
+    Seguro varchar(3),
+    FechaApartado datetime,
+    PrecioCompra float,
+    Especial bit,
+    HigadoNoApto bit,
+    ResultadoAnalisis varchar(1),
+    ClasifInterna varchar(5),
+    ClasifInternaT varchar(5),
+    DocDib bit,
+    DocHoja bit,
+    DocDeclaracion bit,
+    DocGuia bit,
+    DocConduce bit,
+    DocAutorizacion bit,
+    MarcaPelo varchar(10),
+    NumeroPelo varchar(10),
+    Estado varchar(10),
+    CodPaisOrigen varchar(3),
+    CodProvincia varchar(2),
+    EsPrecioAlzado bit,
+    ImporteCompra float,
+    EstadoVet varchar(3),
+    BajaAnteMortem bit,
+    Check1 bit,
+    Check2 bit,
+    Check3 bit,
+    Check4 bit,
+    Check5 bit,
+    Check6 bit,
+    Check7 bit,
+    Check8 bit,
+    Check9 bit,
+    Check10 bit,
+    V_FechaCalculo datetime,
+    V_PartesVendidas varchar(20),
+    V_PesoVentaPack float,
+    V_ImpVentaPack float,
+    V_PrVentaPack float,
+    V_PesoVenta float,
+    V_ImpVenta float,
+    V_PrVenta float,
+    V_Merma float,
+    V_Obs varchar(20),
+    V_DesvPeso float,
+    Intervenida bit,
+    Rito varchar(12),
+    ProgramaCalidad varchar(20),
+    FechaIntervencion datetime,
+    FechaLiberacion datetime,
+    Guia varchar(50),
+    ObsHigado varchar(255),
+    Dec_Higado bit,
+    Dec_Pulmon bit,
+    Dec_Rinon bit,
+    Dec_Corazon bit,
+    Dec_Digestivo bit,
+    Dec_Cabeza bit,
+    Dec_Piel bit,
+    MotivoIntervencion varchar(100),
+    UsuarioIntervencion varchar(20),
+    UsuarioLiberacion varchar(20),
+    EsMaquila bit,
+    CodArtCompra varchar(20),
+    Tara1 float,
+    Tara2 float,
+    Bruto1 float,
+    Bruto2 float,
+    PRIMARY KEY (Id, Linea)
+);
+
+CREATE TABLE MV_ClasifEdad (
+    Tipo varchar(15) NOT NULL,
+    Linea int NOT NULL,
+    Codigo varchar(5),
+    Nombre varchar(50),
+    Sexo varchar(2),
+    Pais varchar(3),
+    MesesHasta int,
+    Observacion text,
+    CodArticulo varchar(7),
+    X_Sexo varchar(2),
+    PRIMARY KEY (Tipo, Linea)
+);
+
+CREATE TABLE MV_Sexos (
+    Sexo varchar(2) NOT NULL,
+    Descripcion varchar(50),
+    Simogan varchar(2),
+    PRIMARY KEY (Sexo)
+);
+
+CREATE TABLE MV_Razas (
+    Raza varchar(4) NOT NULL,
+    Descripcion varchar(50),
+    Simogan varchar(4),
+    PRIMARY KEY (Raza)
+);
+
+CREATE TABLE MV_Estados (
+    Estado varchar(10) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    PRIMARY KEY (Estado)
+);
+
+CREATE TABLE MV_EstadoVet (
+    Estado varchar(3) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    PRIMARY KEY (Estado)
+);
+
+CREATE TABLE MV_TiposClasificacion (
+    Tipo varchar(15) NOT NULL,
+    Nombre varchar(50),
+    Observacion text,
+    PRIMARY KEY (Tipo)
+);
+
+CREATE TABLE MV_Clasificacion (
+    Tipo varchar(15) NOT NULL,
+    Codigo varchar(5) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    Observacion text,
+    PRIMARY KEY (Tipo, Codigo)
+);
+
+CREATE TABLE MV_ClasificacionInterna (
+    Tipo varchar(15) NOT NULL,
+    Codigo varchar(5) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    Observacion text,
+    PRIMARY KEY (Tipo, Codigo)
+);
+
+CREATE TABLE MV_ClasifGrasa (
+    Tipo varchar(15) NOT NULL,
+    Codigo varchar(5) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    Observacion text,
+    PRIMARY KEY (Tipo, Codigo)
+);
+
+CREATE TABLE MV_ClasifColor (
+    Tipo varchar(15) NOT NULL,
+    Codigo varchar(5) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    Observacion text,
+    PRIMARY KEY (Tipo, Codigo)
+);
+
+CREATE TABLE MV_Incidencias (
+    Id int NOT NULL,
+    Linea int NOT NULL,
+    Incidencia varchar(15) NOT NULL,
+    Descripcion varchar(50),
+    Observacion text,
+    NetoDecomisado float,
+    PRIMARY KEY (Id, Linea, Incidencia)
+);
+
 CREATE TABLE MV_Calidad (
     Crotal varchar(20),
     FechaMatanza datetime
@@ -1144,7 +1418,12 @@ CREATE TABLE PR_Productividad (
     CodArticulo varchar(20),
     Familia varchar(50),
     Ud varchar(50),
-    Peso decimal(18,4)
+    Peso decimal(18,4),
+    IdElemento varchar(20),
+    IdSesion varchar(50),
+    Perfil varchar(20),
+    Puesto varchar(3),
+    Proceso varchar(20)
 );
 
 CREATE TABLE P_InventarioCajas (
