@@ -28,7 +28,7 @@ Public Class VentasTests
     ' read reloads the configuration from the running .exe's .config, which for the program is its
     ' own but here is the test runner's: this assembly's appSettings (the SQL Server stand-in's
     ' provider) are read first and put back, so later connections of other tests still find them.
-    Private Shared Sub AjustesCargados()
+    Friend Shared Sub AjustesCargados()
         Dim antes As New Specialized.NameValueCollection(Configuration.ConfigurationManager.AppSettings)
         Dim ajustes = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("My.MySettings")
         ajustes.GetProperty("StrTrazabilidad_WS_STR_WS_StrDatos").GetValue(ajustes.GetProperty("Default").GetValue(Nothing))
