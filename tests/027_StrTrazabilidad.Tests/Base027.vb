@@ -20,6 +20,7 @@ Public Class Base027
         Dim bin = AppDomain.CurrentDomain.BaseDirectory
         Environment.CurrentDirectory = bin
         If Not _iniciado Then
+            AjustesCargados()
             Dim sql = Path.GetFullPath(Path.Combine(bin, "..", "..", "..", "..", "027_StrTrazabilidad", "src", "Sql"))
             Crear(sql, "Sistema", "Sistema.sql", "Sistema.Datos.sql")
             Crear(sql, "Empresa1", "Empresa.sql", "Empresa.Datos.sql")
@@ -29,6 +30,20 @@ Public Class Base027
             _iniciado = True
         End If
         ST.Core.Puesto = "001"
+    End Sub
+
+    ' The weighing screen reads 027's My.Settings (its web service address). Under Mono the first
+    ' read reloads the configuration from the running .exe's .config, which for the program is its
+    ' own but here is the test runner's: this assembly's appSettings (the SQL Server stand-in's
+    ' provider) are read first and put back, so later connections of other tests still find them.
+    Private Shared Sub AjustesCargados()
+        Dim antes As New Specialized.NameValueCollection(Configuration.ConfigurationManager.AppSettings)
+        Dim ajustes = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("My.MySettings")
+        ajustes.GetProperty("StrTrazabilidad_WS_STR_WS_StrDatos").GetValue(ajustes.GetProperty("Default").GetValue(Nothing))
+        Dim ahora = Configuration.ConfigurationManager.AppSettings
+        For Each k As String In antes
+            If ahora(k) <> antes(k) Then ahora.Set(k, antes(k))
+        Next
     End Sub
 
     Public ReadOnly Property ST As StrTrazabilidad.__StrTrazabilidad

@@ -24,24 +24,9 @@ Public Class VentasTests
         Base027.Clic(Base027.Ctl(f, "BSiguiente"))
     End Sub
 
-    ' The weighing screen reads 027's My.Settings (its web service address). Under Mono the first
-    ' read reloads the configuration from the running .exe's .config, which for the program is its
-    ' own but here is the test runner's: this assembly's appSettings (the SQL Server stand-in's
-    ' provider) are read first and put back, so later connections of other tests still find them.
-    Friend Shared Sub AjustesCargados()
-        Dim antes As New Specialized.NameValueCollection(Configuration.ConfigurationManager.AppSettings)
-        Dim ajustes = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("My.MySettings")
-        ajustes.GetProperty("StrTrazabilidad_WS_STR_WS_StrDatos").GetValue(ajustes.GetProperty("Default").GetValue(Nothing))
-        Dim ahora = Configuration.ConfigurationManager.AppSettings
-        For Each k As String In antes
-            If ahora(k) <> antes(k) Then ahora.Set(k, antes(k))
-        Next
-    End Sub
-
     ' INICIAR:RECEPCION without a previous order: the supplier PV1, its delivery note ALB-77, then
     ' the weighing screen (closed at once; its operation is returned). Leaves the order's code in cod.
     Private Shared Function Recibir(b As Base027, ByRef cod As String) As String
-        AjustesCargados()
         Terceros(b)
         Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
         b.Sql("DELETE FROM " & tabla & " WHERE COD_TERCERO='PV1'")
@@ -172,8 +157,7 @@ Public Class VentasTests
     Public Sub ExpedicionPesaje_DelPedido_AbreElPesajeDeProductoConElPedido()
         Using b As New Base027
             Dim cod = Pedido(b)
-            AjustesCargados()
-            Dim visto As String = ""
+                Dim visto As String = ""
             b.Dialogos.Acciones("FOpPesaje") = Sub(p)
                                                    Dim op = DirectCast(p, StrTrazabilidad.FOpPesaje)
                                                    visto = op.Operacion.ToString & " " & op._CodPedidoVenta
