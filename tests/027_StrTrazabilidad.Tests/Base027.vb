@@ -12,6 +12,7 @@ Public Class Base027
     Implements IDisposable
 
     Private Shared _iniciado As Boolean
+    Private Shared _ajustes As Specialized.NameValueCollection
     Public ReadOnly Dialogos As New CerradorDialogos
     Private ReadOnly _formularios As New List(Of Form)
 
@@ -19,8 +20,8 @@ Public Class Base027
         SW.Util.lanzarExcepcion = True
         Dim bin = AppDomain.CurrentDomain.BaseDirectory
         Environment.CurrentDirectory = bin
+        AjustesCargados()
         If Not _iniciado Then
-            AjustesCargados()
             Dim sql = Path.GetFullPath(Path.Combine(bin, "..", "..", "..", "..", "027_StrTrazabilidad", "src", "Sql"))
             Crear(sql, "Sistema", "Sistema.sql", "Sistema.Datos.sql")
             Crear(sql, "Empresa1", "Empresa.sql", "Empresa.Datos.sql")
@@ -32,17 +33,19 @@ Public Class Base027
         ST.Core.Puesto = "001"
     End Sub
 
-    ' The weighing screen reads 027's My.Settings (its web service address). Under Mono the first
-    ' read reloads the configuration from the running .exe's .config, which for the program is its
-    ' own but here is the test runner's: this assembly's appSettings (the SQL Server stand-in's
-    ' provider) are read first and put back, so later connections of other tests still find them.
+    ' Under Mono a program's first read of its My.Settings reloads the configuration from the
+    ' running .exe's .config, which for the program is its own but here is the test runner's: this
+    ' assembly's appSettings (the SQL Server stand-in's provider) are kept from the start and put
+    ' back before each test, so its connections still find them.
     Private Shared Sub AjustesCargados()
-        Dim antes As New Specialized.NameValueCollection(Configuration.ConfigurationManager.AppSettings)
-        Dim ajustes = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("My.MySettings")
-        ajustes.GetProperty("StrTrazabilidad_WS_STR_WS_StrDatos").GetValue(ajustes.GetProperty("Default").GetValue(Nothing))
+        If _ajustes Is Nothing Then
+            _ajustes = New Specialized.NameValueCollection(Configuration.ConfigurationManager.AppSettings)
+            Dim ajustes = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("My.MySettings")
+            ajustes.GetProperty("StrTrazabilidad_WS_STR_WS_StrDatos").GetValue(ajustes.GetProperty("Default").GetValue(Nothing))
+        End If
         Dim ahora = Configuration.ConfigurationManager.AppSettings
-        For Each k As String In antes
-            If ahora(k) <> antes(k) Then ahora.Set(k, antes(k))
+        For Each k As String In _ajustes
+            If ahora(k) <> _ajustes(k) Then ahora.Set(k, _ajustes(k))
         Next
     End Sub
 
