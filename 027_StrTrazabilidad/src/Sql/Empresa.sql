@@ -2182,9 +2182,9 @@ CREATE TABLE TB_CABFACT (
     TRAMO_HORA varchar(100),
     USU_CREA varchar(100),
     USU_EXP varchar(100),
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     CH_EXPORTADO bit,
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     DESC_CAB decimal(18,4),
     DESC_LIN decimal(18,4),
     DESC_DIV decimal(18,4),
@@ -2202,7 +2202,7 @@ CREATE TABLE TB_CABFACT (
     RE_EUR decimal(18,4),
     IRPF_EUR decimal(18,4),
     BASE_IRPF_DIV decimal(18,4),
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     N_IMPRESA int
 );
 
@@ -2274,14 +2274,14 @@ CREATE TABLE TB_CABFACTC (
     USU_EXP varchar(100),
     VENCIMIENTO_PREV datetime,
     VENCIMIENTO_REAL datetime,
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     ALBARAN_ORI varchar(100),
     CH_EXPORTADO bit,
     COD_CENTRO varchar(100),
     COD_PEDIDO_ORI varchar(100),
     REF_ALBARAN varchar(100),
     REF_PEDIDO varchar(100),
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     DESC_CAB decimal(18,4),
     DESC_LIN decimal(18,4),
     DESC_DIV decimal(18,4),
@@ -2300,7 +2300,7 @@ CREATE TABLE TB_CABFACTC (
     IRPF_EUR decimal(18,4),
     TOTAL_EUR decimal(18,4),
     BASE_IRPF_DIV decimal(18,4),
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     N_IMPRESA int
 );
 
@@ -3382,7 +3382,7 @@ CREATE TABLE TB_LINFACT (
     TIPO_PR decimal(18,4),
     TipoLiq varchar(100),
     UD decimal(18,4),
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     BASE_PTS decimal(18,4),
     COD_EST2 varchar(100),
     COD_EST3 varchar(100),
@@ -3404,7 +3404,7 @@ CREATE TABLE TB_LINFACT (
     PRECIO_PTS decimal(18,4),
     PRECIO_PTS_II decimal(18,4),
     COD_EST1 varchar(100),
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     P_DESC4 decimal(18,4),
     P_DESC5 decimal(18,4)
 );
@@ -3447,7 +3447,7 @@ CREATE TABLE TB_LINFACTC (
     TIPO_PR decimal(18,4),
     TipoLiq varchar(100),
     UD decimal(18,4),
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     BASE_PTS decimal(18,4),
     COD_EST2 varchar(100),
     COD_EST3 varchar(100),
@@ -3469,7 +3469,7 @@ CREATE TABLE TB_LINFACTC (
     PRECIO_PTS decimal(18,4),
     PRECIO_PTS_II decimal(18,4),
     COD_EST1 varchar(100),
-    -- What the invoice code reads and writes (header, lines, VAT summary), more.
+    -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
     P_DESC4 decimal(18,4),
     P_DESC5 decimal(18,4)
 );

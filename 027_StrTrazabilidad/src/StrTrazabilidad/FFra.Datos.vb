@@ -23,6 +23,7 @@ Namespace StrTrazabilidad
                 LEstado.Text = v("ESTADO") : LDoc.Text = v("TIPO_DOC") : LNumeroD.Text = v("NUMEROD")
                 If v("DIVISA") <> "" Then LDivisa.Text = v("DIVISA")
                 TRefTercero.Text = v("REF_TERCERO")
+                If v("RegIva") <> "" Then SL_TipoOperacion.Text = v("RegIva")
                 LBruto.Text = Format(SL.__DB.__A_Double(v("BRUTO_DIV")), FMTMoneda)
                 LBase.Text = Format(SL.__DB.__A_Double(v("BASE_DIV")), FMTMoneda)
                 LIva.Text = Format(SL.__DB.__A_Double(v("IVA_DIV")), FMTMoneda)
@@ -58,6 +59,9 @@ Namespace StrTrazabilidad
                     ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "ESTADO", "P", True)
                     If _Sesion.Db.EjecutarSql(ins, False) <= 0 Then CodFra = "" : Return False
                 End If
+                ' The rate of the invoice's currency, which its totals are worked out in.
+                Dim Cambio As Double = SL.__DB.__A_Double(LCambioEur.Text)
+                If Cambio = 0 Then _ST.Core.Sistema.Monedas.DimeCambioPTS(LDivisa.Text, Cambio)
                 Dim Sql As String = "UPDATE " & TablaCab & " SET COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(TTercero.Text) &
                                     ",TIPO_TERCERO=" & _Sesion.Db.SQL.PonComillas(LTipo.Text) &
                                     ",COD_CENTRO=" & _Sesion.Db.SQL.PonComillas(TCentro.Text) &
@@ -65,6 +69,8 @@ Namespace StrTrazabilidad
                                     ",TIPO_DOC=" & _Sesion.Db.SQL.PonComillas(LDoc.Text) &
                                     ",DIVISA=" & _Sesion.Db.SQL.PonComillas(LDivisa.Text) &
                                     ",REF_TERCERO=" & _Sesion.Db.SQL.PonComillas(TRefTercero.Text) &
+                                    ",RegIva=" & _Sesion.Db.SQL.PonComillas(SL_TipoOperacion.Text) &
+                                    ",CAMBIO_EUR=" & _Sesion.Db.SQL.A_Numero(Cambio) &
                                     " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(CodFra)
                 _Sesion.Db.EjecutarSql(Sql, False)
                 LCodigo.Text = CodFra

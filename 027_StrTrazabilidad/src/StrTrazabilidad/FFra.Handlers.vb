@@ -38,7 +38,7 @@ Namespace StrTrazabilidad
         End Sub
 
         Private Sub BImprimir_Click(sender As Object, e As EventArgs) Handles BImprimir.Click, ImprimirToolStripMenuItem.Click
-            Imprimir(False)
+            If Imprimir(False) Then RellenaFRA()
         End Sub
 
         Private Sub BCancelar_Click(sender As Object, e As EventArgs) Handles BCancelar.Click

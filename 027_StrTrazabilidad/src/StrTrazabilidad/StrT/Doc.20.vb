@@ -511,8 +511,13 @@ Partial Public Class Doc
                 Dim ff As New FFra
                 ff.EsCompra = EsCompra
                 ff.CodFra = CodFra
-                ff.MdiParent = VentanaPadre
-                ff.Show()
+                ' Without a parent (INICIAR:FRAV/FRAC:EDITAR, which ends when it returns) it is modal.
+                If VentanaPadre Is Nothing Then
+                    ff.ShowDialog()
+                Else
+                    ff.MdiParent = VentanaPadre
+                    ff.Show()
+                End If
 
             Catch ex As Exception
                 MostrarError(ex, "")
