@@ -41,7 +41,10 @@ Namespace StrTrazabilidad
                                     " FROM " & TablaCab & " WHERE 1=1"
                 Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "SERIE", TSerie.Text, False, False, ";")
                 Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "COD_TERCERO", TTercero.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "TIPO_TERCERO", TTipoTercero.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "DEL_TERCERO", TCentro.Text, False, False, ";")
                 Sql &= _Sesion.Db.SQL.CondicionFechas("FECHA", TFecha_0.Text, TFecha_1.Text, True, False)
+                Sql &= _Sesion.Db.SQL.CondicionFechas("VENCIMIENTO_PREV", TFVencIni.Text, TFVencFin.Text, True, False)
                 Select Case CoEstado.SelectedIndex
                     Case 1 : Sql &= " AND ESTADO='P'"
                     Case 2 : Sql &= " AND ESTADO='D'"
@@ -93,6 +96,28 @@ Namespace StrTrazabilidad
 
         Private Sub BFecha_1_Click(sender As Object, e As EventArgs) Handles BFecha_1.Click
             MostrarCalendario(TFecha_1)
+        End Sub
+
+        Private Sub BFVencIni_Click(sender As Object, e As EventArgs) Handles BFVencIni.Click
+            MostrarCalendario(TFVencIni)
+        End Sub
+
+        Private Sub BFVencFin_Click(sender As Object, e As EventArgs) Handles BFVencFin.Click
+            MostrarCalendario(TFVencFin)
+        End Sub
+
+        Private Sub BTipoTercero_Click(sender As Object, e As EventArgs) Handles BTipoTercero.Click
+            _ST.Core.Empresa.TiposTercero.WinSeleccionar(TTipoTercero, True, If(EsCompra, "P", "C"))
+        End Sub
+
+        Private Sub BCentro_Click(sender As Object, e As EventArgs) Handles BCentro.Click
+            Dim Tipos = If(EsCompra, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Proveedor, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Cliente)
+            _ST.Core.Empresa.Centros.WinPantallaSeleccionarCentro(TCentro, TTercero.Text, TTipoTercero.Text, Tipos, True, False, "C.COD_CENTRO,C.COD_TIPO,C.NOMBRE,C.DIRECCION,C.POBLACION")
+        End Sub
+
+        ' The SQL that filled the list, shown as the other lists show theirs.
+        Private Sub LNRegistros_DoubleClick(sender As Object, e As EventArgs) Handles LNRegistros.DoubleClick
+            DimeUltimaSQL(UltimaSql)
         End Sub
 
         Private Sub BTercero_Click(sender As Object, e As EventArgs) Handles BTercero.Click
