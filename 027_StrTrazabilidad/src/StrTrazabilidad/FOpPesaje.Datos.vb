@@ -18,6 +18,7 @@ Namespace StrTrazabilidad
         Public Sub New(Operacion As TiposOperacion)
             InitializeComponent()
             _Operacion = Operacion
+            LFecha.Text = Format(Now, "d")
         End Sub
 
         Public ReadOnly Property Operacion As TiposOperacion
@@ -189,7 +190,7 @@ Namespace StrTrazabilidad
             PaisOri = PaisOri_ : PaisCri = PaisCri_ : PaisMat = PaisMat_ : NrsMat = NrsMat_ : PaisDes = PaisDes_ : NrsDes = NrsDes_
             FechaProduccion = FechaProd : FechaCaducidad = FechaCad
             frmDatosOrigen.LoteOrigen = LoteProd
-            Show()
+            ShowDialog()
             Return True
         End Function
 
