@@ -560,7 +560,7 @@ Module ModInicio
                                     End
 
                                 Case "EXPEDICION:LECTOR"
-                                    _ST.Core.Empresa.Docs.AlbV.WinPantallaExpedicionLector(False, False)
+                                    _ST.Core.Empresa.Docs.AlbV.WinPantallaExpedicionLector("", False)
                                     End
 
                                 Case "EXPEDICION:LECTOR:MINI"
