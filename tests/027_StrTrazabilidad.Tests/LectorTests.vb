@@ -89,8 +89,7 @@ Public Class LectorTests
         Using b As New Base027
             Datos(b)
             ' The pallet counter and the SSCC prefix, as the program asks them the first time.
-            b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='PL'")
-            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Empresa, Delegacion, Ejercicio, Serie, Numero) VALUES ('PL', '" & b.ST.Core.Sistema.Empresa.Codigo & "', '" & b.ST.Core.Sistema.Empresa.Delegacion & "', '" & b.ST.Core.DimeFecha(False).Year & "', 'PL', 0)")
+            If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE Tipo='PL'") = "0" Then b.Sql("INSERT INTO TB_CONTADORES (Tipo, Empresa, Delegacion, Ejercicio, Serie, Numero) VALUES ('PL', '" & b.ST.Core.Sistema.Empresa.Codigo & "', '" & b.ST.Core.Sistema.Empresa.Delegacion & "', '" & b.ST.Core.DimeFecha(False).Year & "', 'PL', 0)")
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='PrefijoPalet_8Dig'")
             b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('PrefijoPalet_8Dig', '38400000', '*', '*', '*')")
             b.ST.Core.IniciarParametros = True
