@@ -3,18 +3,10 @@ Imports System.IO
 ''' <summary>
 ''' Production and slaughter (areas J, K, L, N): pieces weighed and labelled in FOpPesaje as
 ''' INICIAR:TRANSFORMACION:PIEZAS opens it, on workstation 001's TCP scale and label printer (the
-''' stand-ins of stubs/, started on free ports), and the day's pig slaughter list as
+''' stand-ins of stubs/, on the ports the data gives), and the day's pig slaughter list as
 ''' INICIAR:MATANZA:PORCINO opens it.
 ''' </summary>
 Public Class ProduccionTests
-
-    Private Shared Function PuertoLibre() As Integer
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim p = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        Return p
-    End Function
 
     Private Shared Function StandIn(nombre As String, argumentos As String) As Process
         Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", nombre, "bin", "Debug", nombre & ".exe"))
@@ -26,13 +18,12 @@ Public Class ProduccionTests
     <Fact>
     Public Sub PiezasPesadasEnLaBasculaDelPuesto_SeGrabanYEtiquetan()
         Using b As New Base027
-            Dim pBascula = PuertoLibre(), pEtiquetas = PuertoLibre()
-            Dim carpeta = Path.Combine(Path.GetTempPath(), "mat-etiquetas-" & pEtiquetas)
-            Dim bascula = StandIn("BasculaTcp", pBascula & " 7.25")
-            Dim etiquetadora = StandIn("EtiquetadoraTcp", pEtiquetas & " """ & carpeta & """")
+            ' Workstation 001's scale and label printer as the data ships them (the core keeps the
+            ' workstation's scale once read).
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "mat-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = StandIn("BasculaTcp", "5031 7.25")
+            Dim etiquetadora = StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
             Try
-                b.Sql("UPDATE TB_BASCULAS SET Puerto=" & pBascula & " WHERE Puesto='001' AND Bascula='1'")
-                b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='" & pEtiquetas & "' WHERE Puesto='001'")
                 b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('LOMO','PALETA')")
                 b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('LOMO', 'Lomo', 0)")
                 b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('PALETA', 'Paleta', 0)")
@@ -70,8 +61,6 @@ Public Class ProduccionTests
                 Dim etiquetas = Directory.GetFiles(carpeta).OrderBy(Function(a) a).Select(Function(a) File.ReadAllText(a)).ToArray()
                 Assert.Equal({"^XA^FDLOMO 001^FS^XZ", "^XA^FDPALETA 001^FS^XZ"}, etiquetas)
             Finally
-                b.Sql("UPDATE TB_BASCULAS SET Puerto=5031 WHERE Puesto='001' AND Bascula='1'")
-                b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='9100' WHERE Puesto='001'")
                 bascula.Kill()
                 etiquetadora.Kill()
             End Try
