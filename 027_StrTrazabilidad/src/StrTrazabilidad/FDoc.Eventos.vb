@@ -1,0 +1,193 @@
+Imports SW
+Imports SL
+Imports StrTrazabilidad.StrT
+
+Namespace StrTrazabilidad
+Partial Public Class FDoc
+
+    ''' <summary>
+    ''' Lays out the lines grid (one column per _Col index), shows the document that z_Doc holds
+    ''' (a saved one from its tables) and the save button.
+    ''' </summary>
+    Private Sub FDoc_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Try
+            _Rellenando = True
+            _EsCompra = (z_Doc.Tipo = Doc.TiposDocumentos.OfeC)
+            _NombreTipoDocumento = If(_EsCompra, "Oferta de proveedor", "Oferta a cliente")
+            Text = _NombreTipoDocumento
+            TSB_Grabar.Visible = True
+
+            Dim Cols() As String = {"LINEA", "ORDEN", "BUSCAR", "CODIGO", "NOMBRE", "ESTADO", "MARCA", "DESCRIPCION", "UNIDADES", "TIPOUD", "KG", "TIPOPRECIO", "CANTIDAD", "UD", "PRECIO", "IMPORTE", "DTO1", "DTO2", "DTO3", "DTO4", "DTO5", "IMPORTEDESC", "IMPORTENETO", "CODIVA", "CENTROCOSTE", "CENTROCOSTE2", "CENTROCOSTE3"}
+            With StrGrLineas.StrGr
+                .Columns.Clear()
+                For Each c In Cols
+                    .Columns.Add(c, c)
+                Next
+                .AllowUserToAddRows = True
+            End With
+            ColocarAnchoColumnasLineas()
+            _ST.Core.Sistema.TiposOperacion.WinRellenaCombo(CoTipoOperacion, _EsCompra, False)
+            SW.Form.Control.Combo.Situar(CoTipoOperacion, If(_EsCompra, _ST.Core.Sistema.Empresa.RegIvaCompra, _ST.Core.Sistema.Empresa.RegIvaVenta))
+
+            If z_Doc.Id <> 0 Then
+                LId.Text = z_Doc.Id.ToString
+                TTercero.Text = z_Doc.ValorCampoCabecera("CodTercero", "", True)
+                LTerceroNombre.Text = z_Doc.ValorCampoCabecera("NombreTercero")
+                TCentro.Text = z_Doc.ValorCampoCabecera("CodCentro")
+                TFecha.Text = z_Doc.ValorCampoCabecera("Fecha", "d")
+                TReferencia.Text = z_Doc.ValorCampoCabecera("Referencia")
+                For Each Dr As DataRow In z_Doc.DTL(True).Rows
+                    Dim i As Integer = StrGrLineas.StrGr.Rows.Add()
+                    With StrGrLineas.StrGr.Rows(i)
+                        .Cells(_ColLinea).Value = Dr("Linea")
+                        .Cells(_ColOrden).Value = Dr("Orden")
+                        .Cells(_ColCodigo).Value = Dr("CodArticulo")
+                        .Cells(_ColDescripcion).Value = Dr("Concepto")
+                        .Cells(_ColUnidades).Value = Dr("Unidades")
+                        .Cells(_ColTipoUd).Value = Dr("TipoUd")
+                        .Cells(_ColKg).Value = Dr("Kg")
+                        .Cells(_ColTipoPrecio).Value = Dr("TipoPrecio")
+                        .Cells(_ColCantidad).Value = Dr("Cantidad")
+                        .Cells(_ColUd).Value = Dr("Ud")
+                        .Cells(_ColPrecio).Value = Dr("PrecioMon")
+                        .Cells(_ColTipIva).Value = Dr("CodIva")
+                    End With
+                Next
+            Else
+                TTercero.Text = z_CodTercero
+                TFecha.Text = If(String.IsNullOrEmpty(z_Fecha), Format(_ST.Core.Fecha, "d"), z_Fecha)
+            End If
+            _FormularioIniciado = True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        Finally
+            _Rellenando = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Saves the header and then each line of the grid that has an article or a concept. Returns
+    ''' False, after a message, when the header or a line is refused.
+    ''' </summary>
+    Private Function Grabar() As Boolean
+        Try
+            StrGrLineas.StrGr.EndEdit()
+            Dim RespError As String = ""
+            Dim TipoTercero As String = StrT.Datos.Terceros.DimeTipoTercero(_EsCompra, TTercero.Text, TCentro.Text)
+            If Not z_Doc.GrabarCabecera(_EsCompra, CDate(TFecha.Text), TipoTercero, TTercero.Text, TCentro.Text, TReferencia.Text,
+                                        z_Doc.Estado, "", New String() {}, New String() {}, RespError) Then
+                MsgBox("No se ha podido grabar el documento: tercero " & TTercero.Text & vbCrLf & RespError)
+                Return False
+            End If
+            LId.Text = z_Doc.Id.ToString
+            Dim Orden As Integer = 0
+            For Each Fila As System.Windows.Forms.DataGridViewRow In StrGrLineas.StrGr.Rows
+                If Fila.IsNewRow Then Continue For
+                Dim T = Function(c As Integer) If(Fila.Cells(c).Value, "").ToString
+                Dim N = Function(c As Integer) If(IsNumeric(T(c)), CDbl(T(c)), 0)
+                If T(_ColCodigo) = "" AndAlso T(_ColDescripcion) = "" Then Continue For
+                Orden += 1
+                Dim Linea As Integer = CInt(N(_ColLinea))
+                If Not z_Doc.GrabarLinea(_EsCompra, CDate(TFecha.Text), Linea = 0, Linea, Orden, T(_ColCodigo), T(_ColDescripcion),
+                                         N(_ColUnidades), T(_ColTipoUd), N(_ColKg), CInt(N(_ColTipoPrecio)), N(_ColPrecio),
+                                         _ST.Core.Sistema.TiposOperacion.WinCodigoSeleccionado(CoTipoOperacion, False), T(_ColTipIva), New String() {}, New String() {}, RespError) Then
+                    If RespError <> "" Then MsgBox("Línea " & Orden.ToString & ": " & RespError)
+                    Return False
+                End If
+                Fila.Cells(_ColLinea).Value = Linea
+                Fila.Cells(_ColOrden).Value = Orden
+            Next
+            _HayCambios = False
+            Return True
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Function
+
+    Private Sub TSB_Grabar_Click(sender As Object, e As EventArgs) Handles TSB_Grabar.Click
+        Grabar()
+    End Sub
+
+    ''' <summary>F3 saves, as the save button's text says.</summary>
+    Private Sub FDoc_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = System.Windows.Forms.Keys.F3 Then Grabar()
+    End Sub
+
+    Private Sub FDoc_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If _FormularioIniciado Then GrabarAnchosColumnasLineas()
+    End Sub
+
+    Private Sub TSB_Cerrar_Click(sender As Object, e As EventArgs) Handles TSB_Cerrar.Click
+        Close()
+    End Sub
+
+    ''' <summary>The lines options button opens its menu with the left button too.</summary>
+    Private Sub BLinOpciones_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles BLinOpciones.MouseDown
+        ContextMenuLineasOpciones.Show(BLinOpciones, New Point(0, BLinOpciones.Height))
+    End Sub
+
+    ''' <summary>Each "Permitir edición directa" option opens or closes its column of the lines grid.</summary>
+    Private Sub LinPermitirEdicionConceptoMenuItem_Click(sender As Object, e As EventArgs) Handles LinPermitirEdicionConceptoMenuItem.Click
+        StrGrLineas.StrGr.Columns(_ColDescripcion).ReadOnly = Not LinPermitirEdicionConceptoMenuItem.Checked
+    End Sub
+
+    Private Sub LinPermitirEdicionEstadoMenuItem_CheckedChanged(sender As Object, e As EventArgs) Handles LinPermitirEdicionEstadoMenuItem.CheckedChanged
+        If StrGrLineas.StrGr.Columns.Count > _ColEstado Then StrGrLineas.StrGr.Columns(_ColEstado).ReadOnly = Not LinPermitirEdicionEstadoMenuItem.Checked
+    End Sub
+
+    Private Sub LinPermitirEdicionPrecioMenuItem_CheckedChanged(sender As Object, e As EventArgs) Handles LinPermitirEdicionPrecioMenuItem.CheckedChanged
+        If StrGrLineas.StrGr.Columns.Count > _ColPrecio Then StrGrLineas.StrGr.Columns(_ColPrecio).ReadOnly = Not LinPermitirEdicionPrecioMenuItem.Checked
+    End Sub
+
+    ''' <summary>
+    ''' "Recientes" shows the third party's usual articles beside the lines; the options of its menu
+    ''' (calculated from recent documents, prices) fill the list again.
+    ''' </summary>
+    Private Sub ChRecientes_CheckedChanged(sender As Object, e As EventArgs) Handles ChRecientes.CheckedChanged, TipicosCalculadosMenuItem.CheckedChanged, TipicosVerPrecios.CheckedChanged
+        ListaArtTipicos.Items.Clear()
+        If _Rellenando OrElse Not ChRecientes.Checked Then Exit Sub
+        Doc.RellenaListaArticulosTipicos(ListaArtTipicos, z_Doc.Tipo, _EsCompra, TTercero.Text, TCentro.Text,
+                                         StrT.Datos.Terceros.DimeTipoTercero(_EsCompra, TTercero.Text, TCentro.Text),
+                                         TipicosVerPrecios.Checked, TipicosCalculadosMenuItem.Checked, _DiasTipicos)
+    End Sub
+
+    Private _DiasTipicos As Integer = 60
+
+    Private Sub TipicosDiasCalculoMenuItem_Click(sender As Object, e As EventArgs) Handles TipicosDiasCalculoMenuItem.Click
+        Dim r As String = InputBox("Días de cálculo", , _DiasTipicos.ToString)
+        If Not IsNumeric(r) Then Exit Sub
+        _DiasTipicos = CInt(r)
+        TipicosDiasCalculoMenuItem.Text = "Días de cálculo: " & _DiasTipicos.ToString
+        ChRecientes_CheckedChanged(sender, e)
+    End Sub
+
+    ''' <summary>A double click (or Enter) on a usual article adds it as a new line.</summary>
+    Private Sub ListaArtTipicos_DoubleClick(sender As Object, e As EventArgs) Handles ListaArtTipicos.DoubleClick
+        If ListaArtTipicos.SelectedItem Is Nothing Then Exit Sub
+        Dim s As String = ListaArtTipicos.SelectedItem.ToString
+        Dim i As Integer = StrGrLineas.StrGr.Rows.Add()
+        StrGrLineas.StrGr.Rows(i).Cells(_ColCodigo).Value = Strings.Left(s, 8).Trim
+        StrGrLineas.StrGr.Rows(i).Cells(_ColDescripcion).Value = Mid(s, 9).Trim
+        _HayCambios = True
+    End Sub
+
+    Private Sub ListaArtTipicos_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ListaArtTipicos.KeyDown
+        If e.KeyCode = System.Windows.Forms.Keys.Enter Then ListaArtTipicos_DoubleClick(sender, e)
+    End Sub
+
+    ''' <summary>The mark type only applies while "Marca" is ticked.</summary>
+    Private Sub ChMarca_CheckedChanged(sender As Object, e As EventArgs) Handles ChMarca.CheckedChanged
+        CoTipoMarca.Enabled = ChMarca.Checked
+    End Sub
+
+    ''' <summary>The second date shows its weekday; its button picks it from a calendar.</summary>
+    Private Sub TSegundaFecha_TextChanged(sender As Object, e As EventArgs) Handles TSegundaFecha.TextChanged
+        LSegundaFechaDiaSemana.Text = If(IsDate(TSegundaFecha.Text), Format(CDate(TSegundaFecha.Text), "dddd"), "")
+    End Sub
+
+    Private Sub BSegundaFecha_Click(sender As Object, e As EventArgs) Handles BSegundaFecha.Click
+        SW.Util.MostrarCalendario(TSegundaFecha)
+    End Sub
+
+End Class
+End Namespace
