@@ -132,6 +132,8 @@ Public Class VentasTests
     Public Sub ListaDePedidosDeVenta_MuestraElPedido_YEditarLoAbre()
         Using b As New Base027
             Dim cod = Pedido(b)
+            ' The list holds this order alone (other tests leave theirs).
+            b.Sql("DELETE FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO<>'" & cod & "'")
             Dim actual As String = "", editado As String = ""
             b.Dialogos.Acciones("FAlbVEditar") = Sub(e)
                                                      editado = DirectCast(e, CalriRia.FAlbVEditar)._CodigoPedido

@@ -2,7 +2,7 @@ Namespace StrTrazabilidad
 Partial Class FDocs
   Inherits System.Windows.Forms.Form
 
-  Private Sub FDocs_Load(sender As Object, e As EventArgs)
+  Private Sub FDocs_Load(sender As Object, e As EventArgs) Handles MyBase.Load
     Try
 
       Me.CoTipoLista.Items.Add("Cabecera")
