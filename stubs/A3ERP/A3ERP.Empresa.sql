@@ -19,14 +19,16 @@ CREATE TABLE PROVEED (
     CODPRO varchar(10) NOT NULL PRIMARY KEY, NOMPRO varchar(100) NULL, NIFPRO varchar(20) NULL,
     DIRPRO varchar(100) NULL, POBPRO varchar(50) NULL, TELPRO varchar(20) NULL, FAXPRO varchar(20) NULL,
     EMAIL varchar(100) NULL, WEB varchar(100) NULL, TIPIVA varchar(10) NULL, FORPAG varchar(10) NULL,
-    DOCPAG varchar(10) NULL, CODBAN varchar(10) NULL, TARIFA varchar(10) NULL, PARAM1 varchar(50) NULL
+    DOCPAG varchar(10) NULL, CODBAN varchar(10) NULL, TARIFA varchar(10) NULL, PARAM1 varchar(50) NULL,
+    RAZON varchar(100) NULL, DTOPRO varchar(10) NULL, PROVIPRO varchar(50) NULL
 )
 GO
 CREATE TABLE CLIENTES (
     CODCLI varchar(10) NOT NULL PRIMARY KEY, NOMCLI varchar(100) NULL, NIFCLI varchar(20) NULL,
     DIRCLI varchar(100) NULL, POBCLI varchar(50) NULL, TELCLI varchar(20) NULL, FAXCLI varchar(20) NULL,
     EMAIL varchar(100) NULL, WEB varchar(100) NULL, TIPIVA varchar(10) NULL, FORPAG varchar(10) NULL,
-    DOCPAG varchar(10) NULL, CODBAN varchar(10) NULL, TARIFA varchar(10) NULL, PARAM1 varchar(50) NULL
+    DOCPAG varchar(10) NULL, CODBAN varchar(10) NULL, TARIFA varchar(10) NULL, PARAM1 varchar(50) NULL,
+    RAZON varchar(100) NULL, DTOCLI varchar(10) NULL, PROVICLI varchar(50) NULL
 )
 GO
 CREATE TABLE CABEFACV (IDFACV int NOT NULL PRIMARY KEY, SERIE varchar(10) NULL, NUMDOC int NULL, FECHA datetime NULL,

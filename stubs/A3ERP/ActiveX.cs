@@ -28,13 +28,23 @@ namespace a3ERPActiveX
 
         internal static DbConnection Abrir(string baseDatos)
         {
-            var f = DbProviderFactories.GetFactory(ConfigurationManager.AppSettings["SqlServerProvider"] ?? "System.Data.SqlClient");
-            var b = new DbConnectionStringBuilder { ConnectionString = ConfigurationManager.AppSettings["a3ERP.Sistema"] ?? "server=localhost;database=A3ERP" };
+            var f = DbProviderFactories.GetFactory(Ajuste("SqlServerProvider") ?? "System.Data.SqlClient");
+            var b = new DbConnectionStringBuilder { ConnectionString = Ajuste("a3ERP.Sistema") ?? "server=localhost;database=A3ERP" };
             if (baseDatos != null) { b.Remove("initial catalog"); b["database"] = baseDatos; }
             var c = f.CreateConnection();
             c.ConnectionString = b.ConnectionString;
             c.Open();
             return c;
+        }
+
+        /// <summary>A setting of the program's .config; read from its file when Mono has left the appSettings empty later in a session.</summary>
+        static string Ajuste(string clave)
+        {
+            var v = ConfigurationManager.AppSettings[clave];
+            if (v != null) return v;
+            var e = System.Xml.Linq.XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("add")
+                .FirstOrDefault(a => (string)a.Attribute("key") == clave);
+            return (string)e?.Attribute("value");
         }
 
         internal static DbConnection AbrirEmpresa()

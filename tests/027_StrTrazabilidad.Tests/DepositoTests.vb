@@ -155,4 +155,61 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    ' A3's system and company databases (the A3ERP stand-in's scripts, GO between batches).
+    Private Shared Sub CrearA3()
+        Dim bin = AppDomain.CurrentDomain.BaseDirectory
+        For Each d In {("A3ERP", {"A3ERP.Sistema.sql", "A3ERP.Datos.sql"}), ("A3EMP1", {"A3ERP.Empresa.sql"})}
+            IO.File.Delete(IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), d.Item1 & ".db"))
+            Dim db As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=" & d.Item1, d.Item1)
+            For Each archivo In d.Item2
+                For Each t In Text.RegularExpressions.Regex.Split(IO.File.ReadAllText(IO.Path.Combine(bin, archivo)), "^\s*GO\s*$|;[ \t]*\r?$", Text.RegularExpressions.RegexOptions.Multiline)
+                    t = Text.RegularExpressions.Regex.Replace(t, "^\s*--.*$", "", Text.RegularExpressions.RegexOptions.Multiline).Trim
+                    If t <> "" Then db.EjecutarSql(t, False)
+                Next
+            Next
+            db.Conexion.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CarteraA3_EfectosGenerados_SeAgrupanEnUno()
+        Using b As New Base027
+            Maestros(b)
+            CrearA3()
+            ' The A3ERP company and database (Opciones › Parámetros), read again as a new session does.
+            For Each p In {("NexusEmpresa", "1"), ("NexusCadenaConexion", "server=(local);database=A3EMP1")}
+                b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('" & p.Item1 & "','" & p.Item2 & "','*','*','*')")
+            Next
+            b.ST.Core.IniciarParametros = True
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            ' Administrador › A3erp › Generar apuntes de cartera: two effects to collect from C4, pasted as from Excel.
+            Base027.Llamar(m, "GenerarApuntesDeCarteraToolStripMenuItem_Click", m, EventArgs.Empty)
+            Dim g = Base027.Abierto("FNexusCartera")
+            DirectCast(Base027.Ctl(g, "TDatos"), Control).Text = String.Join(vbLf, {"2026-12-15", "2027-01-15"}.Select(
+                Function(v, i) String.Join(vbTab, {"2026-12-15", "C4", "EUR", "V", "D", CStr(i + 1), "False", "RECIBO", "F" & (i + 1), v, CStr(50 * (i + 1)), ""})))
+            Dim informe As String = ""
+            b.Dialogos.Acciones("FListaMensajes") = Sub(f)
+                                                        informe = String.Join(vbLf, DirectCast(Base027.Ctl(f, "Lista"), ListBox).Items.Cast(Of Object))
+                                                        f.Close()
+                                                    End Sub
+            Base027.Clic(Base027.Ctl(g, "BGenerar"))
+            Assert.True(informe.Contains("2 registros generados correctamente"), informe)
+            Dim a3 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=A3EMP1", "A3EMP1")
+            Assert.True(a3.Conectar())
+            Assert.Equal("2", SL.__DB.__A_Texto(a3.DimeValorCampo("SELECT COUNT(*) FROM CARTERA WHERE COBPAG='C' AND CODTERCERO='C4'")))
+            ' A3ERP › Cartera: both pending effects, grouped into one of 150.
+            b.Dialogos.Acciones("FormStrCartera") = Sub(f)
+                                                        Dim gr = DirectCast(Base027.Ctl(f, "Gr"), DataGridView)
+                                                        Assert.Equal(2, gr.Rows.Count)
+                                                        gr.SelectAll()
+                                                        f.Controls.OfType(Of ToolStrip).First.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Agrupar").PerformClick()
+                                                        f.Close()
+                                                    End Sub
+            Base027.Llamar(m, "A3ErpCarteraMenuItem_Click", m, EventArgs.Empty)
+            Assert.Equal("150", SL.__DB.__A_Texto(a3.DimeValorCampo("SELECT IMPORTE FROM CARTERA WHERE PROCEDE='AG'")).Replace(".00", ""))
+            Assert.Equal("2", SL.__DB.__A_Texto(a3.DimeValorCampo("SELECT COUNT(*) FROM CARTERA WHERE PADREAGRU IS NOT NULL")))
+            a3.Conexion.Close()
+        End Using
+    End Sub
+
 End Class

@@ -171,10 +171,15 @@ Namespace SL
 
 #Region "Connection"
         ''' <summary>Invariant name of the ADO.NET provider for a connection type.</summary>
+        Private Shared _proveedorSqlServer As String
+
         Public Shared Function __DimeProveedor(tipo As TiposConexion) As String
             Select Case tipo
                 Case TiposConexion.SqlServer, TiposConexion.SqlServer_Compact
-                    Return If(ConfigurationManager.AppSettings("SqlServerProvider"), "System.Data.SqlClient")
+                    ' Read once, at the first connection: under Mono the appSettings have been seen
+                    ' empty later in a session (once the weighing screen had opened).
+                    If _proveedorSqlServer Is Nothing Then _proveedorSqlServer = If(ConfigurationManager.AppSettings("SqlServerProvider"), "System.Data.SqlClient")
+                    Return _proveedorSqlServer
                 Case TiposConexion.SQLite
                     Return If(ConfigurationManager.AppSettings("SQLiteProvider"), "Mono.Data.Sqlite")
                 Case TiposConexion.OleDb, TiposConexion.Access
