@@ -170,9 +170,9 @@ Namespace SL
 #End Region
 
 #Region "Connection"
-        ''' <summary>Invariant name of the ADO.NET provider for a connection type.</summary>
         Private Shared _proveedorSqlServer As String
 
+        ''' <summary>Invariant name of the ADO.NET provider for a connection type.</summary>
         Public Shared Function __DimeProveedor(tipo As TiposConexion) As String
             Select Case tipo
                 Case TiposConexion.SqlServer, TiposConexion.SqlServer_Compact
