@@ -155,6 +155,36 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Errores_SalidaSinCliente_YEtiquetaRepetida_SeRechazan()
+        Using b As New Base027
+            ' An exit with no customer stays at its first step, and nothing leaves.
+            b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
+                                                         DirectCast(Base027.Ctl(f, "LCodTercero"), Control).Text = ""
+                                                         Base027.Clic(Base027.Ctl(f, "BAceptar"))
+                                                         Assert.True(DirectCast(Base027.Ctl(f, "BAceptar"), Control).Visible)
+                                                         f.Close()
+                                                     End Sub
+            Dim salidas = b.Valor("SELECT COUNT(*) FROM TB_DEPO_CAB WHERE TIPO_DOC='S'")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Llamar(m, "SalidaDeDepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Tercero incorrecto"))
+            Assert.Equal(salidas, b.Valor("SELECT COUNT(*) FROM TB_DEPO_CAB WHERE TIPO_DOC='S'"))
+            ' A new label under a code already defined is refused and its window stays open.
+            b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA,DESCRIPCION) VALUES ('E1','Cajas')")
+            b.Dialogos.Acciones("frmEtiqueta") = Sub(f)
+                                                     DirectCast(Base027.Ctl(f, "TCodigo"), Control).Text = "E1"
+                                                     DirectCast(Base027.Ctl(f, "TNombre"), Control).Text = "Otra"
+                                                     Base027.Llamar(f, "BBI_GrabarCerrar_ItemClick", Nothing, Nothing)
+                                                     Assert.False(f.IsDisposed)
+                                                     f.Close()
+                                                 End Sub
+            b.ST.Core.Empresa.Etiquetas.WinPantallaNuevo()
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Ya existe la etiqueta E1"))
+            Assert.Equal("Cajas", b.Valor("SELECT DESCRIPCION FROM TB_ETIQUETAS WHERE COD_ETIQUETA='E1'"))
+        End Using
+    End Sub
+
     ' A3's system and company databases (the A3ERP stand-in's scripts, GO between batches).
     Private Shared Sub CrearA3()
         Dim bin = AppDomain.CurrentDomain.BaseDirectory
