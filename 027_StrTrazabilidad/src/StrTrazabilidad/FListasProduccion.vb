@@ -171,8 +171,8 @@ Namespace StrTrazabilidad
             TRuta = NuevoFiltro("Ruta")
         End Sub
         Protected Overrides Sub Preparar()
-            Consulta("SELECT C.RUTA,C.COD_PEDIDO,C.COD_TERCERO,C.COD_CENTRO,C.FECHA_ENTREGA,C.ESTADO FROM " & _ST.Core.Empresa.Docs.TablaAlbVCab & " C WHERE C.ESTADO='P'",
-                     "C.RUTA,C.FECHA_ENTREGA,C.COD_PEDIDO", ("C.RUTA=?", TRuta.Text))
+            Consulta("SELECT C.COD_RUTA,C.COD_PEDIDO,C.COD_TERCERO,C.COD_CENTRO,C.FECHA_ENTREGA FROM " & _ST.Core.Empresa.Docs.TablaAlbVCab & " C WHERE C.FECHA_ANULACION IS NULL AND C.FECHA_CIERRE IS NULL",
+                     "C.COD_RUTA,C.FECHA_ENTREGA,C.COD_PEDIDO", ("C.COD_RUTA=?", TRuta.Text))
         End Sub
     End Class
 End Namespace
