@@ -44,6 +44,7 @@ Partial Class FAlbCLista
 
     Private Sub FAlbCLista_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
+            _TablaC = "TB_ALBC_CAB" : _TablaL = "TB_ALBC_LIN" : _TablaR = "TB_ALBC_RES"
             '===FORMATO DE LOS CONTROLES
             SW.Form.Control.Text.EventoUsarFlechaParaFecha(TFecha_0)
             SW.Form.Control.Text.EventoUsarFlechaParaFecha(TFecha_1)
@@ -137,6 +138,7 @@ Partial Class FAlbCLista
             TSerie.Text = ModGlobal._ST.Core.ParametroConfiguracion("AlbCListadoSerie")
             '
             StrT.Informes.ListasEnPantalla.CargaMenuListados("AC", InformesMenuItem)
+            _TablaC = Doc.AlbC.Tabla("C") : _TablaL = Doc.AlbC.Tabla("L") : _TablaR = Doc.AlbC.Tabla("R")
             _FormCargado = True
             '
             RellenaLV()
