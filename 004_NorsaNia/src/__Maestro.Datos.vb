@@ -208,7 +208,8 @@ Partial Public Class __Maestro
     End Function
 
     Public Function DimeNombre(codigo As String) As String
-        If CampoNombre = "" Then Return ""
+        ' No code (a visor's empty pallet type) has no name.
+        If CampoNombre = "" OrElse String.IsNullOrEmpty(codigo) Then Return ""
         Return ValorCampo_s(codigo, CampoNombre, False)
     End Function
 

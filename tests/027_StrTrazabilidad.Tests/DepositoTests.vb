@@ -95,7 +95,7 @@ Public Class DepositoTests
     End Sub
 
     <Fact>
-    Public Sub Conceptos_DeLaEntrada_SonLasTarifasDelCliente()
+    Public Sub Factura_DeUnCliente_CobraSusSaldosPorKilo()
         Using b As New Base027
             Maestros(b)
             ' Depósito › Datos básicos › Conceptos and Tarifas: storage at 0.10 a kilo for C3.
@@ -116,6 +116,19 @@ Public Class DepositoTests
                                                     End Sub
             Doc.Depo.PantallaLista(Nothing)
             Assert.Equal("ALM", b.Valor("SELECT CODIGO FROM TB_DEPO_CONC WHERE COD_DEPO='" & cod & "'"))
+            ' Depósito › Generación de facturas: customer C3, invoiced today with its balances.
+            b.Dialogos.Acciones("FDepoFact") = Sub(f)
+                                                   DirectCast(Base027.Ctl(f, "TCliente"), Control).Text = "C3"
+                                                   DirectCast(Base027.Ctl(f, "TSerie"), Control).Text = "D"
+                                                   DirectCast(Base027.Ctl(f, "TDesde"), DateTimePicker).Value = Today.AddDays(-1)
+                                                   DirectCast(Base027.Ctl(f, "THasta"), DateTimePicker).Value = Today
+                                                   Base027.Clic(Todos(f).First(Function(c) c.Text = "Generar"))
+                                                   f.Close()
+                                               End Sub
+            Base027.Llamar(m, "GeneraciónDeFacturasToolStripMenuItem_Click", m, EventArgs.Empty)
+            Assert.True(b.Valor("SELECT COUNT(*) FROM TB_CABFACT WHERE COD_TERCERO='C3'") = "1", String.Join(vbLf, b.Dialogos.Vistos))
+            ' Storage of the 830 kg gross held (520 + 310), one line an article.
+            Assert.Equal("830", b.Valor("SELECT SUM(L.KG) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='C3' AND L.CODIGO='ALM'"))
         End Using
     End Sub
 
@@ -184,6 +197,13 @@ Public Class DepositoTests
             Assert.Equal("Cajas", b.Valor("SELECT DESCRIPCION FROM TB_ETIQUETAS WHERE COD_ETIQUETA='E1'"))
         End Using
     End Sub
+
+    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n In Todos(h) : Yield n : Next
+        Next
+    End Function
 
     ' A3's system and company databases (the A3ERP stand-in's scripts, GO between batches).
     Private Shared Sub CrearA3()
