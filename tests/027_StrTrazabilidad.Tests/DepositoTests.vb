@@ -139,6 +139,7 @@ Public Class DepositoTests
             Dim impresora As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
             impresora.Start()
             b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='" & DirectCast(impresora.LocalEndpoint, Net.IPEndPoint).Port & "' WHERE Puesto='001'")
+            b.ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(0)
             Dim recibido = Threading.Tasks.Task.Run(Function()
                                                         Using c = impresora.AcceptTcpClient(), r As New IO.StreamReader(c.GetStream())
                                                             Return r.ReadToEnd()
@@ -165,6 +166,8 @@ Public Class DepositoTests
             Assert.True(recibido.Wait(10000), String.Join(vbLf, b.Dialogos.Vistos))
             Assert.Contains("^FDLote 7^FS", recibido.Result)
             impresora.Stop()
+            b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='9100' WHERE Puesto='001'")
+            b.ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(0)
         End Using
     End Sub
 
