@@ -95,7 +95,7 @@ Public Class DepositoTests
     End Sub
 
     <Fact>
-    Public Sub Conceptos_DeLaEntrada_SonLasTarifasDelCliente()
+    Public Sub Factura_DeUnCliente_CobraSusSaldosPorKilo()
         Using b As New Base027
             Maestros(b)
             ' Depósito › Datos básicos › Conceptos and Tarifas: storage at 0.10 a kilo for C3.
@@ -116,6 +116,19 @@ Public Class DepositoTests
                                                     End Sub
             Doc.Depo.PantallaLista(Nothing)
             Assert.Equal("ALM", b.Valor("SELECT CODIGO FROM TB_DEPO_CONC WHERE COD_DEPO='" & cod & "'"))
+            ' Depósito › Generación de facturas: customer C3, invoiced today with its balances.
+            b.Dialogos.Acciones("FDepoFact") = Sub(f)
+                                                   DirectCast(Base027.Ctl(f, "TCliente"), Control).Text = "C3"
+                                                   DirectCast(Base027.Ctl(f, "TSerie"), Control).Text = "D"
+                                                   DirectCast(Base027.Ctl(f, "TDesde"), DateTimePicker).Value = Today.AddDays(-1)
+                                                   DirectCast(Base027.Ctl(f, "THasta"), DateTimePicker).Value = Today
+                                                   Base027.Clic(Todos(f).First(Function(c) c.Text = "Generar"))
+                                                   f.Close()
+                                               End Sub
+            Base027.Llamar(m, "GeneraciónDeFacturasToolStripMenuItem_Click", m, EventArgs.Empty)
+            Assert.True(b.Valor("SELECT COUNT(*) FROM TB_CABFACT WHERE COD_TERCERO='C3'") = "1", String.Join(vbLf, b.Dialogos.Vistos))
+            ' Storage of the 830 kg gross held (520 + 310), one line an article.
+            Assert.Equal("830", b.Valor("SELECT SUM(L.KG) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='C3' AND L.CODIGO='ALM'"))
         End Using
     End Sub
 
@@ -126,6 +139,7 @@ Public Class DepositoTests
             Dim impresora As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
             impresora.Start()
             b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='" & DirectCast(impresora.LocalEndpoint, Net.IPEndPoint).Port & "' WHERE Puesto='001'")
+            b.ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(0)
             Dim recibido = Threading.Tasks.Task.Run(Function()
                                                         Using c = impresora.AcceptTcpClient(), r As New IO.StreamReader(c.GetStream())
                                                             Return r.ReadToEnd()
@@ -152,6 +166,102 @@ Public Class DepositoTests
             Assert.True(recibido.Wait(10000), String.Join(vbLf, b.Dialogos.Vistos))
             Assert.Contains("^FDLote 7^FS", recibido.Result)
             impresora.Stop()
+            b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='9100' WHERE Puesto='001'")
+            b.ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(0)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Errores_SalidaSinCliente_YEtiquetaRepetida_SeRechazan()
+        Using b As New Base027
+            ' An exit with no customer stays at its first step, and nothing leaves.
+            b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
+                                                         DirectCast(Base027.Ctl(f, "LCodTercero"), Control).Text = ""
+                                                         Base027.Clic(Base027.Ctl(f, "BAceptar"))
+                                                         Assert.True(DirectCast(Base027.Ctl(f, "BAceptar"), Control).Visible)
+                                                         f.Close()
+                                                     End Sub
+            Dim salidas = b.Valor("SELECT COUNT(*) FROM TB_DEPO_CAB WHERE TIPO_DOC='S'")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Llamar(m, "SalidaDeDepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Tercero incorrecto"))
+            Assert.Equal(salidas, b.Valor("SELECT COUNT(*) FROM TB_DEPO_CAB WHERE TIPO_DOC='S'"))
+            ' A new label under a code already defined is refused and its window stays open.
+            b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA,DESCRIPCION) VALUES ('E1','Cajas')")
+            b.Dialogos.Acciones("frmEtiqueta") = Sub(f)
+                                                     DirectCast(Base027.Ctl(f, "TCodigo"), Control).Text = "E1"
+                                                     DirectCast(Base027.Ctl(f, "TNombre"), Control).Text = "Otra"
+                                                     Base027.Llamar(f, "BBI_GrabarCerrar_ItemClick", Nothing, Nothing)
+                                                     Assert.False(f.IsDisposed)
+                                                     f.Close()
+                                                 End Sub
+            b.ST.Core.Empresa.Etiquetas.WinPantallaNuevo()
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Ya existe la etiqueta E1"))
+            Assert.Equal("Cajas", b.Valor("SELECT DESCRIPCION FROM TB_ETIQUETAS WHERE COD_ETIQUETA='E1'"))
+        End Using
+    End Sub
+
+    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n In Todos(h) : Yield n : Next
+        Next
+    End Function
+
+    ' A3's system and company databases (the A3ERP stand-in's scripts, GO between batches).
+    Private Shared Sub CrearA3()
+        Dim bin = AppDomain.CurrentDomain.BaseDirectory
+        For Each d In {("A3ERP", {"A3ERP.Sistema.sql", "A3ERP.Datos.sql"}), ("A3EMP1", {"A3ERP.Empresa.sql"})}
+            IO.File.Delete(IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), d.Item1 & ".db"))
+            Dim db As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=" & d.Item1, d.Item1)
+            For Each archivo In d.Item2
+                For Each t In Text.RegularExpressions.Regex.Split(IO.File.ReadAllText(IO.Path.Combine(bin, archivo)), "^\s*GO\s*$|;[ \t]*\r?$", Text.RegularExpressions.RegexOptions.Multiline)
+                    t = Text.RegularExpressions.Regex.Replace(t, "^\s*--.*$", "", Text.RegularExpressions.RegexOptions.Multiline).Trim
+                    If t <> "" Then db.EjecutarSql(t, False)
+                Next
+            Next
+            db.Conexion.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CarteraA3_EfectosGenerados_SeAgrupanEnUno()
+        Using b As New Base027
+            Maestros(b)
+            CrearA3()
+            ' The A3ERP company and database (Opciones › Parámetros), read again as a new session does.
+            For Each p In {("NexusEmpresa", "1"), ("NexusCadenaConexion", "server=(local);database=A3EMP1")}
+                b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('" & p.Item1 & "','" & p.Item2 & "','*','*','*')")
+            Next
+            b.ST.Core.IniciarParametros = True
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            ' Administrador › A3erp › Generar apuntes de cartera: two effects to collect from C4, pasted as from Excel.
+            Base027.Llamar(m, "GenerarApuntesDeCarteraToolStripMenuItem_Click", m, EventArgs.Empty)
+            Dim g = Base027.Abierto("FNexusCartera")
+            DirectCast(Base027.Ctl(g, "TDatos"), Control).Text = String.Join(vbLf, {"2026-12-15", "2027-01-15"}.Select(
+                Function(v, i) String.Join(vbTab, {"2026-12-15", "C4", "EUR", "V", "D", CStr(i + 1), "False", "RECIBO", "F" & (i + 1), v, CStr(50 * (i + 1)), ""})))
+            Dim informe As String = ""
+            b.Dialogos.Acciones("FListaMensajes") = Sub(f)
+                                                        informe = String.Join(vbLf, DirectCast(Base027.Ctl(f, "Lista"), ListBox).Items.Cast(Of Object))
+                                                        f.Close()
+                                                    End Sub
+            Base027.Clic(Base027.Ctl(g, "BGenerar"))
+            Assert.True(informe.Contains("2 registros generados correctamente"), informe)
+            Dim a3 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=A3EMP1", "A3EMP1")
+            Assert.True(a3.Conectar())
+            Assert.Equal("2", SL.__DB.__A_Texto(a3.DimeValorCampo("SELECT COUNT(*) FROM CARTERA WHERE COBPAG='C' AND CODTERCERO='C4'")))
+            ' A3ERP › Cartera: both pending effects, grouped into one of 150.
+            b.Dialogos.Acciones("FormStrCartera") = Sub(f)
+                                                        Dim gr = DirectCast(Base027.Ctl(f, "Gr"), DataGridView)
+                                                        Assert.Equal(2, gr.Rows.Count)
+                                                        gr.SelectAll()
+                                                        f.Controls.OfType(Of ToolStrip).First.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Agrupar").PerformClick()
+                                                        f.Close()
+                                                    End Sub
+            Base027.Llamar(m, "A3ErpCarteraMenuItem_Click", m, EventArgs.Empty)
+            Assert.Equal("150", SL.__DB.__A_Texto(a3.DimeValorCampo("SELECT IMPORTE FROM CARTERA WHERE PROCEDE='AG'")).Replace(".00", ""))
+            Assert.Equal("2", SL.__DB.__A_Texto(a3.DimeValorCampo("SELECT COUNT(*) FROM CARTERA WHERE PADREAGRU IS NOT NULL")))
+            a3.Conexion.Close()
         End Using
     End Sub
 
