@@ -33,15 +33,22 @@ Public Class Base027
         ST.Core.Puesto = "001"
     End Sub
 
-    ' Under Mono a program's first read of its My.Settings reloads the configuration from the
-    ' running .exe's .config, which for the program is its own but here is the test runner's: this
-    ' assembly's appSettings (the SQL Server stand-in's provider) are kept from the start and put
-    ' back before each test, so its connections still find them.
+    ' Under Mono the first read of an assembly's My.Settings reloads the configuration from the
+    ' running .exe's .config, which for the program is its own but here is the test runner's: the
+    ' settings of 027 and of the parts it references are read once at the start, and this
+    ' assembly's appSettings (the SQL Server stand-in's provider) are kept and put back before
+    ' each test, so its connections still find them.
     Private Shared Sub AjustesCargados()
         If _ajustes Is Nothing Then
             _ajustes = New Specialized.NameValueCollection(Configuration.ConfigurationManager.AppSettings)
-            Dim ajustes = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("My.MySettings")
-            ajustes.GetProperty("StrTrazabilidad_WS_STR_WS_StrDatos").GetValue(ajustes.GetProperty("Default").GetValue(Nothing))
+            Dim programa = GetType(StrTrazabilidad.FOpPesaje).Assembly
+            ' The parts beside the program (not the framework's).
+            For Each n In programa.GetReferencedAssemblies().Select(Function(r) r.Name).Append(programa.GetName.Name)
+                If Not {".dll", ".exe"}.Any(Function(x) File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, n & x))) Then Continue For
+                Dim t = Reflection.Assembly.Load(n).GetType("My.MySettings")
+                Dim s = TryCast(t?.GetProperty("Default")?.GetValue(Nothing), Configuration.ApplicationSettingsBase)
+                If s IsNot Nothing AndAlso s.Properties.Count > 0 Then Dim v = s(s.Properties.Cast(Of Configuration.SettingsProperty).First.Name)
+            Next
         End If
         Dim ahora = Configuration.ConfigurationManager.AppSettings
         For Each k As String In _ajustes

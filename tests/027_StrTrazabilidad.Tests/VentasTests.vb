@@ -133,7 +133,9 @@ Public Class VentasTests
         Using b As New Base027
             Dim cod = Pedido(b)
             ' The list holds this order alone (other tests leave theirs).
-            b.Sql("DELETE FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO<>'" & cod & "'")
+            For Each tabla In {b.ST.Core.Empresa.Docs.TablaAlbVLin, b.ST.Core.Empresa.Docs.TablaAlbVCab}
+                b.Sql("DELETE FROM " & tabla & " WHERE COD_PEDIDO<>'" & cod & "'")
+            Next
             Dim actual As String = "", editado As String = ""
             b.Dialogos.Acciones("FAlbVEditar") = Sub(e)
                                                      editado = DirectCast(e, CalriRia.FAlbVEditar)._CodigoPedido
