@@ -135,6 +135,7 @@ Partial Public Class FAlbVEditar
                         .DataGr.AllowUserToDeleteRows = False
 
                     Else
+                        .DataGr.AllowUserToAddRows = True
                         If PermitirCambiarConceptoMenuItem.Checked Then ' de linea
                             .DataGr.Columns(_ColConcepto).DefaultCellStyle.BackColor = Color.White
                             .DataGr.Columns(_ColConcepto).ReadOnly = False

@@ -1,0 +1,72 @@
+''' <summary>
+''' Sales and shipping (areas G, H): an order whose lines are typed in 028 FAlbVEditar's lines grid
+''' as FMain's Ventas › Pedidos › Nuevo pedido opens it, and the rules it rests on.
+''' </summary>
+Public Class ExpedicionTests
+
+    ' Customer CX1 and the articles AX1, AX2 of these tests.
+    Private Shared Sub Datos(b As Base027)
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='CLX'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('CLX', 'Clientes', 'C', 'A')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='CX1'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('CX1', 'Cliente Expedicion', 'CLX', 'A')")
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('AX1','AX2')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS, TIPO_PRECIO) VALUES ('AX1', 'Lomo', '', 1, 0)")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS, TIPO_PRECIO) VALUES ('AX2', 'Panceta', '', 1, 0)")
+        Dim docs = b.ST.Core.Empresa.Docs
+        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CX1')")
+        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CX1'")
+    End Sub
+
+    ' Types a value in a cell of the lines grid as the user does (the new row included).
+    Private Shared Sub Teclear(g As DataGridView, fila As Integer, col As Integer, texto As String)
+        g.CurrentCell = g(col, fila)
+        ' Mono's grid puts its first current cell on column 0 whatever is asked: the user's click again.
+        If g.CurrentCell.ColumnIndex <> col Then g.CurrentCell = g(col, fila)
+        g.BeginEdit(True)
+        g.EditingControl.Text = texto
+        g.NotifyCurrentCellDirty(True)
+        g.CurrentCell = g(If(col = 4, 2, 4), fila)
+        Base027.Pausa(50)
+    End Sub
+
+    ' Nuevo pedido of FMain for CX1: the lines button saves the header, then the lines are typed
+    ' in a new row of the grid (article, units, kg). Returns the open editor.
+    Private Shared Function Pedido(b As Base027, ParamArray lineas()() As String) As CalriRia.FAlbVEditar
+        Datos(b)
+        Dim m = b.Mostrar(New LorvaRa.FMain)
+        Base027.Clic(m.VentasNuevoPedidoMenuItem)
+        Dim f = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
+        f.LTipoTercero.Text = "CLX"
+        f.TTercero.Text = "CX1"
+        Base027.Llamar(f, "BLineas_Click", Base027.Ctl(f, "BLineas"), EventArgs.Empty)
+        Dim g = DirectCast(Base027.Ctl(f, "StrGrLineas"), StrControles.StrGrid).DataGr
+        ' The new-row placeholder is offered. Mono's bound grid doubles rows added under it, so it
+        ' is off while the rows are added as the grid's own AddNew adds them, then back on.
+        Assert.True(g.AllowUserToAddRows)
+        g.AllowUserToAddRows = False
+        For Each l In lineas
+            Dim t = DirectCast(g.DataSource, DataTable)
+            t.Rows.Add(t.NewRow())
+            Dim fila = t.Rows.Count - 1
+            Teclear(g, fila, 4, l(0))
+            Teclear(g, fila, 2, l(1))
+            Teclear(g, fila, 3, l(2))
+        Next
+        g.AllowUserToAddRows = True
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub NuevoPedido_LineasTecleadasEnLaRejilla_SeGrabanConSuArticulo()
+        Using b As New Base027
+            Dim f = Pedido(b, {"AX1", "2", "10"}, {"AX2", "1", "4"})
+            Dim cod = f._CodigoPedido
+            Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
+            Dim docs = b.ST.Core.Empresa.Docs
+            Dim lin = b.Valor("SELECT GROUP_CONCAT(SIGES_NMLINEA || ':' || COD_ARTICULO || ':' || CONCEPTO || ':' || PESO, ' ') FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'")
+            Assert.True(lin = "1:AX1:Lomo:10 2:AX2:Panceta:4", lin & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+End Class
