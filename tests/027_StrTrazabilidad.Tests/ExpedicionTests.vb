@@ -69,4 +69,55 @@ Public Class ExpedicionTests
         End Using
     End Sub
 
+    Private Shared Function StandIn(nombre As String, argumentos As String) As Process
+        Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", nombre, "bin", "Debug", nombre & ".exe"))
+        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & argumentos) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+        p.StandardOutput.ReadLine()
+        Return p
+    End Function
+
+    ' The order of CX1 with its two lines, served in FOpPesaje as INICIAR:EXPEDICION:PESAJE opens it
+    ' for the order: one box of each line weighed on workstation 001's scale and labelled.
+    <Fact>
+    Public Sub ExpedicionPesaje_CajasPesadasYEtiquetadas_PasanAlAlbaranDelPedido()
+        Using b As New Base027
+            Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "exp-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = StandIn("BasculaTcp", "5031 6.5")
+            Dim etiquetadora = StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                Dim f = Pedido(b, {"AX1", "2", "10"}, {"AX2", "1", "4"})
+                Dim cod = f._CodigoPedido
+                Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='EX1'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido) VALUES ('EX1', 'Caja', '^XA^FD{CodArticulo} {Id}^FS^XZ')")
+                b.Dialogos.Vistos.Clear()
+                b.Dialogos.Acciones("FOpPesaje") =
+                    Sub(p)
+                        Base027.Ctl(p, "StrEtiquetado1").CodigoEtiqueta = "EX1"
+                        ' Destination: the shipment (Expedicion).
+                        DirectCast(Base027.Ctl(p, "CoDestino"), ComboBox).SelectedIndex = 2
+                        Dim lv = DirectCast(Base027.Ctl(p, "LVArticulos"), ListView)
+                        For i = 0 To 1
+                            lv.SelectedItems.Clear()
+                            lv.Items(i).Selected = True
+                            Base027.Pausa(50)
+                            DirectCast(Base027.Ctl(p, "CoEstado"), ComboBox).SelectedIndex = 0
+                            Base027.Clic(Base027.Ctl(Base027.Ctl(p, "Visor1"), "BPeso"))
+                            Base027.Clic(Base027.Ctl(p, "BGrabar"))
+                        Next
+                        p.Close()
+                    End Sub
+                StrTrazabilidad.StrT.Datos.Produccion.ExpedicionPesaje(cod, True)
+                Dim docs = b.ST.Core.Empresa.Docs
+                Dim lin = b.Valor("SELECT GROUP_CONCAT(COD_ARTICULO || ':' || KG_REAL, ' ') FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'")
+                Assert.True(lin = "AX1:6.5 AX2:6.5", lin & " / " & String.Join(" / ", b.Dialogos.Vistos) & " / " & b.Valor("SELECT GROUP_CONCAT(ID || ':' || COD_ARTICULO || ':' || IFNULL(COD_PEDIDO_VENTA,'-'), ' ') FROM ELEM_RECEPCION WHERE COD_ARTICULO IN ('AX1','AX2')"))
+                Base027.Pausa(500)
+                Assert.Equal(2, IO.Directory.GetFiles(carpeta).Length)
+            Finally
+                bascula.Kill()
+                etiquetadora.Kill()
+            End Try
+        End Using
+    End Sub
+
 End Class

@@ -29,6 +29,8 @@ Namespace StrTrazabilidad
                 End If
                 ' The states to choose for an article that has none (EstadoActual takes the initial).
                 If CoEstado.Items.Count = 0 Then CoEstado.Items.AddRange({"Fresco", "Congelado"})
+                ' Shipping an order: its lines are the articles to weigh.
+                If _CodPedidoVenta <> "" Then RellenaArticulos()
             Catch ex As Exception
                 Util.MostrarError(ex)
             End Try
