@@ -69,6 +69,18 @@ Public Class ExpedicionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NuevoPedido_ArticuloDesconocidoEnLaRejilla_NoSeGraba()
+        Using b As New Base027
+            Dim f = Pedido(b, {"NOEXISTE", "1", "3"})
+            Dim cod = f._CodigoPedido
+            Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("tiene mal colocado el artículo"))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM " & b.ST.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'"))
+            f.Close()
+        End Using
+    End Sub
+
     Private Shared Function StandIn(nombre As String, argumentos As String) As Process
         Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", nombre, "bin", "Debug", nombre & ".exe"))
         Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & argumentos) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
@@ -77,9 +89,10 @@ Public Class ExpedicionTests
     End Function
 
     ' The order of CX1 with its two lines, served in FOpPesaje as INICIAR:EXPEDICION:PESAJE opens it
-    ' for the order: one box of each line weighed on workstation 001's scale and labelled.
+    ' for the order: one box of each line weighed on workstation 001's scale and labelled; then
+    ' closed.
     <Fact>
-    Public Sub ExpedicionPesaje_CajasPesadasYEtiquetadas_PasanAlAlbaranDelPedido()
+    Public Sub ExpedicionPesaje_CajasPesadasYEtiquetadas_PasanAlAlbaranQueSeCierra()
         Using b As New Base027
             Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "exp-etiquetas-" & Guid.NewGuid.ToString("N"))
             Dim bascula = StandIn("BasculaTcp", "5031 6.5")
@@ -112,8 +125,28 @@ Public Class ExpedicionTests
                 Dim lin = b.Valor("SELECT GROUP_CONCAT(COD_ARTICULO || ':' || KG_REAL, ' ') FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'")
                 Assert.True(lin = "AX1:6.5 AX2:6.5", lin & " / " & String.Join(" / ", b.Dialogos.Vistos) & " / " & b.Valor("SELECT GROUP_CONCAT(ID || ':' || COD_ARTICULO || ':' || IFNULL(COD_PEDIDO_VENTA,'-'), ' ') FROM ELEM_RECEPCION WHERE COD_ARTICULO IN ('AX1','AX2')"))
                 Base027.Pausa(500)
-                Assert.Equal(2, IO.Directory.GetFiles(carpeta).Length)
+                Dim etiquetas = IO.Directory.GetFiles(carpeta).Select(Function(a) IO.File.ReadAllText(a)).ToArray()
+                Assert.Contains(etiquetas, Function(e) e.StartsWith("^XA^FDAX1 "))
+                Assert.Contains(etiquetas, Function(e) e.StartsWith("^XA^FDAX2 "))
+                ' Then closed as FMain's Expedición directa prepares it: saved and left closed
+                ' (XF_DocCerrar, full close).
+                For Each c In {"AlbVCrearPedNoServ=1", "AlbVCrearPedUdNoServ=1"}
+                    Dim v = c.Split("="c)
+                    b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='" & v(0) & "'")
+                    b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('" & v(0) & "', '" & v(1) & "', '*', '*', '*')")
+                Next
+                Dim cierre As Boolean
+                b.Dialogos.Acciones("XF_DocCerrar") = Sub(x)
+                                                          cierre = True
+                                                          Base027.Clic(Base027.Ctl(x, "BCierreTotal"))
+                                                      End Sub
+                b.Dialogos.Acciones("FAlbVEditar") = Sub(e) Base027.Clic(Base027.Ctl(e, "TSB_Grabar"))
+                b.Dialogos.Respuesta = DialogResult.Yes
+                b.ST.Core.Empresa.Docs.AlbV.WinPantallaEditarPedido(cod)
+                Assert.True(cierre AndAlso Not b.Dialogos.Vistos.Any(Function(v) v.Contains("Exception")), String.Join(" / ", b.Dialogos.Vistos))
+                Assert.NotEqual("", b.Valor("SELECT FECHA_CIERRE FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
             Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro IN ('AlbVCrearPedNoServ','AlbVCrearPedUdNoServ')")
                 bascula.Kill()
                 etiquetadora.Kill()
             End Try

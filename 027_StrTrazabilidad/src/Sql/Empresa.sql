@@ -4477,8 +4477,6 @@ CREATE TABLE TB_PEDIDOS (
     FECHA_EXP datetime,
     USU_EXP varchar(50),
     TOTAL_UDS decimal(18,4),
-    UD_REAL decimal(18,4),
-    KG_REAL decimal(18,4),
     EDI_DESADV varchar(50),
     FRA_EVDEBEX varchar(50),
     COD_PEDIDO_ORI varchar(20),
