@@ -64,13 +64,13 @@ Partial Friend Class FAlbCEditar
             Util.MostrarError(ex, "")
         End Try
     End Function
-    Private Sub _MePreciosArt_0_Click(sender As Object, e As EventArgs)
+    Private Sub _MePreciosArt_0_Click(sender As Object, e As EventArgs) Handles _MePreciosArt_0.Click
         MostrarUltimosPrecios(True)
     End Sub
-    Private Sub _MePreciosArt_1_Click(sender As Object, e As EventArgs)
+    Private Sub _MePreciosArt_1_Click(sender As Object, e As EventArgs) Handles _MePreciosArt_1.Click
         MostrarUltimosPrecios(False)
     End Sub
-    Private Sub TParte_Leave(sender As Object, e As EventArgs)
+    Private Sub TParte_Leave(sender As Object, e As EventArgs) Handles TParte.Leave
         Try
 
 

@@ -55,7 +55,7 @@ Partial Friend Class FAlbCEditar
         End Try
     End Function
 
-    Private Sub BTotal_Click(sender As Object, e As EventArgs)
+    Private Sub BTotal_Click(sender As Object, e As EventArgs) Handles BTotal.Click
         Try
             Dim Grabar As Boolean
             ' An empty code means the order has never been saved, so the user is asked first.
@@ -254,24 +254,24 @@ Partial Friend Class FAlbCEditar
         End Try
     End Function
 
-    Private Sub TSB_Grabar_Click(sender As Object, e As EventArgs)
+    Private Sub TSB_Grabar_Click(sender As Object, e As EventArgs) Handles TSB_Grabar.Click
         If Grabar(False) Then Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
-    Private Sub ImprimirPedidoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImprimirPedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirPedidoToolStripMenuItem.Click
         If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimePedido(_CodigoPedido, Nothing, False, False, Nothing)
     End Sub
-    Private Sub ImprimirDocumentoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImprimirDocumentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirDocumentoToolStripMenuItem.Click
         If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimeOrdenCompra(_CodigoPedido, Nothing, False, False, Nothing)
     End Sub
-    Private Sub ImprimirAlbaránToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImprimirAlbaránToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirAlbaránToolStripMenuItem.Click
         If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimeAlbaran(_CodigoPedido, Nothing, False, False, Nothing)
     End Sub
-    Private Sub ImprimirPesadasMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImprimirPesadasMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirPesadasMenuItem.Click
         If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimeListaPesadas(_CodigoPedido, Nothing, False, False, Nothing)
     End Sub
 
-    Private Sub TSB_Imprimir_ButtonClick(sender As Object, e As EventArgs)
+    Private Sub TSB_Imprimir_ButtonClick(sender As Object, e As EventArgs) Handles TSB_Imprimir.ButtonClick
         Try
             If _CodigoPedido <> "" Then
                 ' A closed document prints as a delivery note, an open one as an order.
@@ -287,7 +287,7 @@ Partial Friend Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub BFPago_Click(sender As Object, e As EventArgs)
+    Private Sub BFPago_Click(sender As Object, e As EventArgs) Handles BFPago.Click
         Try
             Dim Respuesta As String = StrT.Datos.FormasPago.Seleccionar(TFPago)
             If Respuesta <> "" Then
@@ -302,7 +302,7 @@ Partial Friend Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub TFPago_Leave(sender As Object, e As EventArgs)
+    Private Sub TFPago_Leave(sender As Object, e As EventArgs) Handles TFPago.Leave
         Try
             Dim Respuesta As String = StrT.Datos.FormasPago.DimeNombre(TFPago.Text)
             ' The tooltip shows the payment term name, or is empty when the code is not found.
@@ -314,7 +314,7 @@ Partial Friend Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub LFechaCierre_Click(sender As Object, e As EventArgs)
+    Private Sub LFechaCierre_Click(sender As Object, e As EventArgs) Handles LFechaCierre.Click
         Try
             ' Only editable in state P, and only when the label already shows a date.
             If _CodigoPedido <> "" And DimeEstadoActual() = "P" Then
@@ -346,7 +346,7 @@ Partial Friend Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub L_L_18_Click(sender As Object, e As EventArgs)
+    Private Sub L_L_18_Click(sender As Object, e As EventArgs) Handles L_L_18.Click
         Try
             ' Exchange rates can only be edited in state P.
             If DimeEstadoActual() = "P" Then
@@ -359,7 +359,7 @@ Partial Friend Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub LCambio_0_Click(sender As Object, e As EventArgs)
+    Private Sub LCambio_0_Click(sender As Object, e As EventArgs) Handles LCambio_0.Click
         Try
             ' The text is read from whichever label raised the click.
             Dim L As Label = sender

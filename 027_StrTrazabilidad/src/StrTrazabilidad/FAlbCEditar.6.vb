@@ -105,7 +105,7 @@ Partial Friend Class FAlbCEditar
 		End Try
 	End Function
 
-	Private Sub BFiltrar_Click(sender As Object, e As EventArgs)
+	Private Sub BFiltrar_Click(sender As Object, e As EventArgs) Handles BFiltrar.Click
 		Try
 			' The button Tag holds the column the search applies to; without it nothing is done.
 			If BFiltrar.Tag Is Nothing Then Exit Sub
@@ -145,7 +145,7 @@ Partial Friend Class FAlbCEditar
 		End If
 		Return True
 	End Function
-	Private Sub BLineas_Click(sender As Object, e As EventArgs)
+	Private Sub BLineas_Click(sender As Object, e As EventArgs) Handles BLineas.Click
 		Try
 			Call ColocaTarifa()
 			' Lines are shown only after the header has been saved.
@@ -216,7 +216,7 @@ Partial Friend Class FAlbCEditar
 	''' LEstado receives a code (P, C or F) and replaces it with its label. The label matches no
 	''' case, so the re-raised event stops there. Lines can be changed only while provisional.
 	''' </summary>
-	Private Sub LEstado_TextChanged(sender As Object, e As EventArgs)
+	Private Sub LEstado_TextChanged(sender As Object, e As EventArgs) Handles LEstado.TextChanged
 		Try
 			Select Case LEstado.Text
 				Case "P"
@@ -233,7 +233,7 @@ Partial Friend Class FAlbCEditar
 			MostrarError(ex, "")
 		End Try
 	End Sub
-	Private Sub TabC_SelectedIndexChanged(sender As Object, e As EventArgs)
+	Private Sub TabC_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabC.SelectedIndexChanged
 		Try
 			' Until the note has a code, only the lines tab can be shown.
 			If _CodigoPedido = "" Then
@@ -279,7 +279,7 @@ Partial Friend Class FAlbCEditar
 	''' entry. A provisional note is saved first. If the user declines marking it received, or
 	''' closing fails, nothing else happens.
 	''' </summary>
-	Private Sub BEstado_Click(sender As Object, e As EventArgs)
+	Private Sub BEstado_Click(sender As Object, e As EventArgs) Handles BEstado.Click
 		Try
 			If _CodigoPedido <> "" Then
 				Dim Estado As String = DimeEstadoActual()
@@ -332,7 +332,7 @@ Partial Friend Class FAlbCEditar
 			MostrarError(ex, "")
 		End Try
 	End Sub
-	Private Sub CoCodigo_DropDownClosed(sender As Object, e As EventArgs)
+	Private Sub CoCodigo_DropDownClosed(sender As Object, e As EventArgs) Handles CoCodigo.DropDownClosed
 		Try
 			Dim Codigo = SL.Datos.VCad(CoCodigo.Text, "")
 			Dim Fila As Integer = 0
@@ -354,7 +354,7 @@ Partial Friend Class FAlbCEditar
 			MostrarError(ex, "")
 		End Try
 	End Sub
-	Private Sub LTipoTercero_TextChanged(sender As Object, e As EventArgs)
+	Private Sub LTipoTercero_TextChanged(sender As Object, e As EventArgs) Handles LTipoTercero.TextChanged
 		Try
 			Select Case LTipoTercero.Text
 				Case "PI"
@@ -371,7 +371,7 @@ Partial Friend Class FAlbCEditar
 			MostrarError(ex, "")
 		End Try
 	End Sub
-	Private Sub TCentro_Leave(sender As Object, e As EventArgs)
+	Private Sub TCentro_Leave(sender As Object, e As EventArgs) Handles TCentro.Leave
 		ColocarFormaPago()
 	End Sub
 	''' <summary>
@@ -379,7 +379,7 @@ Partial Friend Class FAlbCEditar
 	''' unless already confirmed. An invoiced note stops here. The form closes only when the invoice
 	''' screen returns an invoice code.
 	''' </summary>
-	Private Sub TSB_GenerarFactura_Click(sender As Object, e As EventArgs)
+	Private Sub TSB_GenerarFactura_Click(sender As Object, e As EventArgs) Handles TSB_GenerarFactura.Click
 		Try
 			' The handler exits only when there are changes and saving them fails.
 			If _hayCambios Then If Not Grabar(False) Then Exit Sub
@@ -409,13 +409,13 @@ Partial Friend Class FAlbCEditar
 			MostrarError(ex, "")
 		End Try
 	End Sub
-	Private Sub PermitirCambiarConceptoMenuItem_Click(sender As Object, e As EventArgs)
+	Private Sub PermitirCambiarConceptoMenuItem_Click(sender As Object, e As EventArgs) Handles PermitirCambiarConceptoMenuItem.Click
 		BTotal_Click(Nothing, Nothing)
 	End Sub
-	Private Sub TSB_Detalle1Copiar_Click(sender As Object, e As EventArgs)
+	Private Sub TSB_Detalle1Copiar_Click(sender As Object, e As EventArgs) Handles TSB_Detalle1Copiar.Click
 		StrGrDetalle1.StrGr.CopiarListado(False, False)
 	End Sub
-	Private Sub TSB_Detalle1RehacerLista_Click(sender As Object, e As EventArgs)
+	Private Sub TSB_Detalle1RehacerLista_Click(sender As Object, e As EventArgs) Handles TSB_Detalle1RehacerLista.Click
 		RellenaListaDetalle(StrGrDetalle1, 0)
 	End Sub
 	''' <summary>
@@ -456,13 +456,13 @@ Partial Friend Class FAlbCEditar
 			MostrarError(ex, "")
 		End Try
 	End Function
-	Private Sub VerDetalleMenuItem_Click(sender As Object, e As EventArgs)
+	Private Sub VerDetalleMenuItem_Click(sender As Object, e As EventArgs) Handles VerDetalleMenuItem.Click
 		SplitC.Panel2Collapsed = Not VerDetalleMenuItem.Checked
 	End Sub
-	Private Sub TSB_Detalle2CopiarLista_Click(sender As Object, e As EventArgs)
+	Private Sub TSB_Detalle2CopiarLista_Click(sender As Object, e As EventArgs) Handles TSB_Detalle2CopiarLista.Click
 		_grDet2.CopiarListado(False, False)
 	End Sub
-	Private Sub TSB_Detalle2RehacerLista_Click(sender As Object, e As EventArgs)
+	Private Sub TSB_Detalle2RehacerLista_Click(sender As Object, e As EventArgs) Handles TSB_Detalle2RehacerLista.Click
 		Try
 			If StrGrLineas.StrGr.CurrentRow Is Nothing Then
 				StrGrDetalle2.StrGr.Rows.Clear()
@@ -474,7 +474,7 @@ Partial Friend Class FAlbCEditar
 		End Try
 
 	End Sub
-	Private Sub BCentroCoste_Click(sender As Object, e As EventArgs)
+	Private Sub BCentroCoste_Click(sender As Object, e As EventArgs) Handles BCentroCoste.Click
 		If _ST.Core.Empresa.CentrosCoste.WinPantallaSeleccionar(TCentroCoste, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "") = DialogResult.OK _
 		Then TCentroCoste.ForeColor = SystemColors.WindowText
 	End Sub

@@ -8,7 +8,7 @@ Partial Class FAlbCEditar
     Public WithEvents TTarifa As TextBox
     Public WithEvents BGenerico As Button
 
-    Private Sub TSB_CambiarLinea_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_CambiarLinea_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_CambiarLinea.Click
         Try
             If StrGrDetalle2.StrGr.SelectedRows.Count > 0 Then
                 If StrGrLineas.StrGr.SelectedRows Is Nothing Then Exit Sub
@@ -60,11 +60,11 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub PermitirCambiarTipoDeIvaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PermitirCambiarTipoDeIvaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PermitirCambiarTipoDeIvaMenuItem.Click
         BTotal_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub TCentroCoste_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TCentroCoste_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TCentroCoste.Leave
         Try
             If _ST.Core.Empresa.CentrosCoste.Existe(TCentroCoste.Text, False) Then
                 TCentroCoste.ForeColor = SystemColors.WindowText
@@ -73,7 +73,7 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub TCentroCoste_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TCentroCoste_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TCentroCoste.TextChanged
         ' The text stays red until Leave finds the cost centre. It also stays red if the lookup
         ' throws.
         TCentroCoste.ForeColor = Color.Red
@@ -96,7 +96,7 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub VerCentroCostePorLinea_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub VerCentroCostePorLinea_Click(ByVal sender As Object, ByVal e As EventArgs) Handles VerCentroCostePorLinea.Click
         Try
             ' Totals are recalculated after the column's visibility changes.
             StrGrLineas.StrGr.Columns(_ColCentroCoste).Visible = VerCentroCostePorLinea.Checked
@@ -105,7 +105,7 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub CoTipoOperacion_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CoTipoOperacion_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CoTipoOperacion.SelectedIndexChanged
         Try
             For i As Integer = 0 To StrGrLineas.StrGr.RowCount - 1
                 ' VAT is recalculated for every line. An exception ends the loop silently, leaving
@@ -116,16 +116,16 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub TSB_ImprimirDetalle_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_ImprimirDetalle_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_ImprimirDetalle.Click
         _grDet1.Imprimir("Detalle de albarán " & LCodPedido.Text, "", "", Nothing)
     End Sub
 
-    Private Sub TSB_ImprimirDetalleLinea_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_ImprimirDetalleLinea_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_ImprimirDetalleLinea.Click
         ' The title uses the 1-based line number of the current row.
         _grDet2.Imprimir("Detalle de albarán " & LCodPedido.Text & " Línea " & Format(StrGrLineas.StrGr.CurrentRow.Index + 1), "", "", Nothing)
     End Sub
 
-    Private Sub MostrarDetalleDeMercanciaPrevistaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MostrarDetalleDeMercanciaPrevistaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MostrarDetalleDeMercanciaPrevistaToolStripMenuItem.Click
         Try
             Dim s As String = "SELECT D.Elemento Palet,E.COD_ARTICULO CodArticulo,A.Nombre,E.Id"
             ' Each row counts as one id. Net weight is gross minus tare, for example 1200 - 200 =
@@ -149,10 +149,10 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub LTercero_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LTercero_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LTercero.Click
     End Sub
 
-    Private Sub BFirmar_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BFirmar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BFirmar.Click
         Try
             ' Without a document code there is nothing to sign.
             If _CodigoPedido = "" Then Exit Sub
@@ -164,7 +164,7 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub BFirmasComprobar_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BFirmasComprobar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BFirmasComprobar.Click
         Try
             If _CodigoPedido = "" Then Exit Sub
 
@@ -179,7 +179,7 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub BFirmaValidar_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BFirmaValidar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BFirmaValidar.Click
         Try
             Dim n As Integer = _StrGridFirmas.Seleccion.Rows.Count
             If n > 0 Then
@@ -227,7 +227,7 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub BProvOrigen_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BProvOrigen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BProvOrigen.Click
         _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TProvOrigen, True, False,
             "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "COD_TIPO_P IS NOT NULL", "A", Nothing)
         ' Setting the text from the selector does not raise Leave, so the tooltip is refreshed
@@ -235,7 +235,7 @@ Partial Class FAlbCEditar
         TProvOrigen_Leave(Nothing, Nothing)
     End Sub
 
-    Private Sub TGenCodPostal_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TGenCodPostal_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TGenCodPostal.Leave
         Try
             If TGenCodPostal.Text = "" Then Exit Sub
             ' A province already entered is never overwritten.
@@ -249,11 +249,11 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub TGenCodPostal_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TGenCodPostal_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TGenCodPostal.TextChanged
 
     End Sub
 
-    Private Sub TTercero_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TTercero_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TTercero.Leave
         ComprobarEsGenerico()
     End Sub
 
@@ -273,21 +273,21 @@ Partial Class FAlbCEditar
         End Try
     End Function
 
-    Private Sub BGenerico_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BGenerico_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BGenerico.Click
         If StrT.Doc.AlbC.WinPantallaDatosGenerico(_CodigoPedido) Then
             ' The lines are reloaded only when the generic-data screen reports a change.
             RellenaPedido()
         End If
     End Sub
 
-    Private Sub LTercero_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LTercero_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LTercero.TextChanged
         Try
             ColocaTarifa()
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub TProvOrigen_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TProvOrigen_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TProvOrigen.Leave
         Try
             ' The code is trimmed before the lookup. An empty code clears the tooltip.
             TProvOrigen.Text = TProvOrigen.Text.Trim
@@ -301,16 +301,16 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub TProvOrigen_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TProvOrigen_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TProvOrigen.TextChanged
 
 
     End Sub
 
-    Private Sub LExpediente_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LExpediente_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LExpediente.Click
 
     End Sub
 
-    Private Sub LExpediente_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LExpediente_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles LExpediente.DoubleClick
         Try
             If LExpediente.Text = "" Then Exit Sub
             _Sesion.Expedientes.WinPantallaEditar(LExpediente.Text, "")
@@ -318,16 +318,16 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub TTercero_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TTercero_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TTercero.TextChanged
         ' Any change to the supplier marks the form as modified.
         _hayCambios = True
     End Sub
 
-    Private Sub RaPedidoOriginalDetallado_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RaPedidoOriginalDetallado_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RaPedidoOriginalDetallado.SelectedIndexChanged
         RellenaPedidoOriginal()
     End Sub
 
-    Private Sub LCodPedidoOri_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LCodPedidoOri_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LCodPedidoOri.Click
         Try
             Dim CodPedido As String = LCodPedidoOri.Text
             If CodPedido = "" Then Exit Sub
@@ -380,7 +380,7 @@ Partial Class FAlbCEditar
         End Try
     End Function
 
-    Private Sub TSB_CierreParcial_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_CierreParcial_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_CierreParcial.Click
         Try
             ' The dialog closes with OK only when the partial close saves.
             If Grabar(True) Then DialogResult = Windows.Forms.DialogResult.OK
@@ -389,7 +389,7 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub LEstado_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LEstado_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LEstado.Click
         Try
             ' Only the exact status text "Facturado" opens the invoice.
             If LEstado.Text = "Facturado" Then StrT.Doc.AlbC.MostrarFactura(_CodigoPedido, Me.ParentForm)
@@ -398,7 +398,7 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub LContrato_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LContrato_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles LContrato.DoubleClick
         Try
             ' Only a positive id opens the contract.
             Dim IdContrato As Integer = LContrato.Text.A_Integer
@@ -408,7 +408,7 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
-    Private Sub StrGrLineas_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StrGrLineas_Load(ByVal sender As Object, ByVal e As EventArgs) Handles StrGrLineas.Load
     End Sub
 
     Private Function RellenaDatosArticulo(ByVal fila As Integer) As Boolean
@@ -489,7 +489,7 @@ Partial Class FAlbCEditar
         End If
     End Function
 
-    Private Sub StrGrLineas_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub StrGrLineas_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles StrGrLineas.RowEnter
         Try
             RellenaDatosArticulo(e.RowIndex)
         Catch ex As Exception

@@ -37,9 +37,7 @@ Partial Friend Class FAlbCEditar
   Private _DsLineas As System.Data.DataSet
 
   ''' <summary>
-  ''' These column positions are ReadOnly, so only a declaration or a constructor can assign them.
-  ''' With no initializer here, each stays 0 unless a constructor sets it, and every such unset
-  ''' column would point at the same first column.
+  ''' These column positions are ReadOnly: the constructor sets them.
   ''' </summary>
   Private ReadOnly _ColCodPedido As Integer
   Private ReadOnly _ColLinea As Integer
@@ -78,6 +76,53 @@ Partial Friend Class FAlbCEditar
   Private _grDet1 As SW.Form.Control.__DataGr
   Private _grDet2 As SW.Form.Control.__DataGr
 
+
+  ''' <summary>The line columns in the order of RellenaLineas' SELECT.</summary>
+  Public Sub New()
+    InitializeComponent()
+    _ColCodPedido = 0 : _ColLinea = 1 : _ColUdPedido = 2 : _ColKgPedido = 3 : _ColCodArticulo = 4
+    _ColConcepto = 5 : _ColDescripcion = 6 : _ColEnvase = 7 : _ColCentroCoste = 8 : _ColPrecio = 9
+    _ColUd = 10 : _ColUdAlbaran = 11 : _ColKgAlbaran = 12 : _ColImporteBruto = 13 : _ColTipoPrecio = 14
+    _ColTipIva = 15 : _ColPorcIva = 16 : _ColUdIni = 17 : _ColkgIni = 18
+  End Sub
+
+  ''' <summary>
+  ''' Shows the order or delivery note of _CodigoPedido, or a new one (dated today, for the supplier
+  ''' the caller put in TTercero) whose header and lines are saved by TSB_Grabar.
+  ''' </summary>
+  Private Sub FAlbCEditar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Try
+      _TablaC = StrT.Doc.AlbC.Tabla("C", _EsBackup) : _TablaL = StrT.Doc.AlbC.Tabla("L", _EsBackup) : _TablaR = StrT.Doc.AlbC.Tabla("R", _EsBackup)
+      _PSetting = New System.Drawing.Printing.PrinterSettings
+      _FormatoDiv = _ST.Core.Empresa.FormatoMoneda
+      _EsNuevo = (_CodigoPedido = "")
+      _StrGridFirmas = New DorraLor.XtraGridManager(GridFirmas, _Sesion.Db, "AlbCFirmas", "", "")
+      _ST.Core.Sistema.Monedas.WinRellenaCombo(CoDivisa, False, "{OmitirAnulados}", "{CampoNombre}", True, False, "", True, "")
+      _ST.Core.Sistema.TiposOperacion.WinRellenaCombo(CoTipoOperacion, True, False)
+      _ST.Core.Empresa.Almacen.Almacenes.WinRellenaCombo(SL_Almacen, "{OmitirAnulados}", "{CampoNombre}", False, "", "", False)
+      _ClEvT = New CalriRia.__Core.__Empresa.__Terceros.__EventosTercero(_ST.Core)
+      _ClEvT.AsignarEventos(True, "P", BTipoTercero, LTipoTercero, BTercero, TTercero, BCentro, TCentro, If(_EsNuevo, CoTipoOperacion, Nothing), Nothing, LTercero, LCentro, BLineas, TSL_Info, ImBloqueo)
+      AddHandler StrGrLineas.StrGr.CellBeginEdit, AddressOf DataGrLineas_CellBeginEdit
+      AddHandler StrGrLineas.StrGr.CellEnter, AddressOf DataGrLineas_CellEnter
+      AddHandler StrGrLineas.StrGr.CellMouseDown, AddressOf DataGrLineas_CellMouseDown
+      AddHandler StrGrLineas.StrGr.CellEndEdit, AddressOf DataGrLineas_CellEndEdit
+      AddHandler StrGrLineas.StrGr.KeyDown, AddressOf DataGrLineas_KeyDown
+      AddHandler StrGrLineas.StrGr.UserDeletingRow, AddressOf DataGrLineas_UserDeletingRow
+      If _EsNuevo Then
+        TFechaPedido.Text = Format(_ST.Core.Fecha, "d")
+        TFechaEntrega.Text = Format(_ST.Core.Fecha, "d")
+        If TTercero.Text <> "" Then _ClEvT.ColocaTercero(False)
+        If CoDivisa.SelectedIndex < 0 AndAlso CoDivisa.Items.Count > 0 Then CoDivisa.SelectedIndex = 0
+        RellenaLineas()
+        PermitirDatos()
+      Else
+        RellenaPedido()
+      End If
+      _Inicializado = True
+    Catch ex As Exception
+      SW.Util.MostrarError(ex, "")
+    End Try
+  End Sub
 
 End Class
 End Namespace
