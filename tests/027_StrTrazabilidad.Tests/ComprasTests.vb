@@ -1,0 +1,121 @@
+Imports System.IO
+
+''' <summary>
+''' Purchases (area F): goods received with INICIAR:RECEPCION and weighed on workstation 001's TCP
+''' scale and label printer (the stand-ins of stubs/, on the ports the data gives), then the
+''' purchase document in FAlbCEditar as INICIAR:ALBC:EDITAR opens it, saved and reopened.
+''' </summary>
+Public Class ComprasTests
+
+    Private Shared Function StandIn(nombre As String, argumentos As String) As Process
+        Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", nombre, "bin", "Debug", nombre & ".exe"))
+        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & argumentos) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+        p.StandardOutput.ReadLine()
+        Return p
+    End Function
+
+    ' Supplier PC1 (type PRC) and the counter of the reception's order series PA.
+    Private Shared Sub Datos(b As Base027)
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='PRC'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('PRC', 'Proveedores', 'P', 'A')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='PC1'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('PC1', 'Proveedor Compras', 'PRC', 'A')")
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('CANAL','CUARTO')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('CANAL', 'Canal', 0)")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('CUARTO', 'Cuarto', 0)")
+        b.Sql("DELETE FROM " & StrTrazabilidad.StrT.Doc.AlbC.Tabla() & " WHERE COD_TERCERO='PC1'")
+        b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='CAMC'")
+        b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('CAMC', 'Camara compras')")
+        b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC'")
+        b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PA', 'EMP1', '01', '9999', 20, 0, 1)")
+    End Sub
+
+    <Fact>
+    Public Sub Recepcion_DosPesadas_ElDocumentoDeCompraLasMuestra_GrabadoYReabierto()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "alc-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = StandIn("BasculaTcp", "5031 12.5")
+            Dim etiquetadora = StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                Datos(b)
+                b.Dialogos.Respuesta = DialogResult.Yes
+                b.Dialogos.Acciones("FOpPesaje") =
+                    Sub(f)
+                        Dim art = DirectCast(Base027.Ctl(f, "TCodArticulo"), TextBox)
+                        Dim destino = DirectCast(Base027.Ctl(f, "CoDetalleDestino"), ComboBox)
+                        destino.SelectedIndex = destino.Items.Count - 1
+                        For Each codigo In {"CANAL", "CUARTO"}
+                            art.Text = codigo
+                            Base027.Llamar(f, "CambiarArticuloManual")
+                            DirectCast(Base027.Ctl(f, "CoEstado"), ComboBox).SelectedIndex = 0
+                            Base027.Clic(Base027.Ctl(Base027.Ctl(f, "Visor1"), "BPeso"))
+                            Base027.Clic(Base027.Ctl(f, "BGrabar"))
+                        Next
+                        f.Close()
+                    End Sub
+                b.Dialogos.Acciones("FRecepcionar") =
+                    Sub(f)
+                        Base027.Llamar(f, "FRecepcionar_Activated", f, EventArgs.Empty)
+                        DirectCast(Base027.Ctl(f, "RaNoHayPedidoPrevio"), RadioButton).Checked = True
+                        DirectCast(Base027.Ctl(f, "LOrigenTipoTercero"), Control).Text = "PRC"
+                        DirectCast(Base027.Ctl(f, "TOrigenTercero"), Control).Text = "PC1"
+                        Base027.Clic(Base027.Ctl(f, "BSiguiente"))
+                        DirectCast(Base027.Ctl(f, "TReferencia"), Control).Text = "ALB-31"
+                        Base027.Clic(Base027.Ctl(f, "BSiguiente"))
+                    End Sub
+                StrTrazabilidad.StrT.Operaciones.Recepcion()
+                Base027.Pausa(500)
+                b.Dialogos.Respuesta = DialogResult.OK
+                Dim cod = b.Valor("SELECT COD_PEDIDO FROM " & StrTrazabilidad.StrT.Doc.AlbC.Tabla() & " WHERE COD_TERCERO='PC1'")
+                Assert.True(cod <> "", String.Join(" / ", b.Dialogos.Vistos))
+                Dim pesadas = b.Valor("SELECT GROUP_CONCAT(COD_ARTICULO || '|' || PESO_BRUTO, ' ') FROM ELEM_RECEPCION WHERE CodPedidoCompra='" & cod & "'")
+                Assert.True(pesadas = "CANAL|12.5 CUARTO|12.5", pesadas & ": " & String.Join(" / ", b.Dialogos.Vistos))
+
+                ' The document as INICIAR:ALBC:EDITAR:<cod> opens it: header, lines and totals; saved, then reopened.
+                Dim vistos As New List(Of String)
+                Dim editor As Action(Of Form) =
+                    Sub(e)
+                        Dim lin = DirectCast(Base027.Ctl(e, "StrGrLineas"), StrControles.StrGrid).StrGr
+                        vistos.Add(CStr(Base027.Ctl(e, "LTercero").Text) & "|" & CStr(Base027.Ctl(e, "TRefTercero").Text) & "|" &
+                                   String.Join(",", Enumerable.Range(0, lin.Rows.Count - 1).Select(Function(i) lin.Item(4, i).Value.ToString & ":" & lin.Item(12, i).Value.ToString)) & "|" & CStr(Base027.Ctl(e, "LImpBruto").Text))
+                        If vistos.Count = 1 Then
+                            ' A price of 2 on each line, then Grabar (its totals are worked out on saving).
+                            lin.Item(9, 0).Value = 2 : lin.Item(9, 1).Value = 2
+                            Base027.Clic(Base027.Ctl(e, "TSB_Grabar"))
+                        End If
+                        e.Close()
+                    End Sub
+                For Each vez In {1, 2}
+                    b.Dialogos.Acciones("FAlbCEditar") = editor
+                    StrTrazabilidad.StrT.Doc.AlbC.PantallaEditar(cod, False, "", False)
+                Next
+                Assert.True(vistos.Count = 2, String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal({"Proveedor Compras|ALB-31|CANAL:12.5,CUARTO:12.5|0.00", "Proveedor Compras|ALB-31|CANAL:12.5,CUARTO:12.5|50.00"}, vistos)
+            Finally
+                bascula.Kill()
+                etiquetadora.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AlbaranNuevo_ConUnProveedorQueNoExiste_NoSeGraba()
+        Using b As New Base027
+            Datos(b)
+            Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
+            Dim antes = b.Valor("SELECT COUNT(*) FROM " & tabla)
+            b.Dialogos.Acciones("FAlbCEditar") =
+                Sub(e)
+                    DirectCast(Base027.Ctl(e, "LTipoTercero"), Control).Text = "PRC"
+                    DirectCast(Base027.Ctl(e, "TTercero"), Control).Text = "NOEXISTE"
+                    Base027.Clic(Base027.Ctl(e, "TSB_Grabar"))
+                    e.Close()
+                End Sub
+            ' As INICIAR:ALBC:NUEVO opens it.
+            StrTrazabilidad.StrT.Doc.AlbC.PantallaNuevo("")
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("PROVEEDOR INCORRECTO"))
+            Assert.Equal(antes, b.Valor("SELECT COUNT(*) FROM " & tabla))
+        End Using
+    End Sub
+
+End Class
