@@ -39,8 +39,11 @@ Public Class ComprasTests
             Try
                 Datos(b)
                 b.Dialogos.Respuesta = DialogResult.Yes
-                b.Dialogos.Acciones("FOpPesaje") =
+                Dim pesaje As Action(Of Form) = Nothing
+                pesaje =
                     Sub(f)
+                        ' The screen may be caught while its Load still asks for the record type: later then.
+                        If Base027.Ctl(f, "Visor1").Logistica Is Nothing Then b.Dialogos.Acciones("FOpPesaje") = pesaje : Return
                         Dim art = DirectCast(Base027.Ctl(f, "TCodArticulo"), TextBox)
                         Dim destino = DirectCast(Base027.Ctl(f, "CoDetalleDestino"), ComboBox)
                         destino.SelectedIndex = destino.Items.Count - 1
@@ -53,6 +56,7 @@ Public Class ComprasTests
                         Next
                         f.Close()
                     End Sub
+                b.Dialogos.Acciones("FOpPesaje") = pesaje
                 b.Dialogos.Acciones("FRecepcionar") =
                     Sub(f)
                         Base027.Llamar(f, "FRecepcionar_Activated", f, EventArgs.Empty)
@@ -92,8 +96,8 @@ Public Class ComprasTests
                 Assert.True(vistos.Count = 2, String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Equal({"Proveedor Compras|ALB-31|CANAL:12.5,CUARTO:12.5|0.00", "Proveedor Compras|ALB-31|CANAL:12.5,CUARTO:12.5|50.00"}, vistos)
             Finally
-                bascula.Kill()
-                etiquetadora.Kill()
+                If Not bascula.HasExited Then bascula.Kill()
+                If Not etiquetadora.HasExited Then etiquetadora.Kill()
             End Try
         End Using
     End Sub
