@@ -32,7 +32,9 @@ Namespace StrTrazabilidad
         Protected Overrides Function Aceptar() As Boolean
             If TTercero.Text = "" OrElse TCodigo.Text = "" Then MsgBox("Indique el tercero y el código del contacto") : Return False
             If _CodContacto = "" Then
-                If Not StrT.Datos.Terceros.Contactos.GrabarNuevo(TTercero.Text, TCentro.Text, TTipo.Text, TCodigo.Text, TNombre.Text) Then Return False
+                ' GrabarNuevo hands its values to Db.NuevoRegistro, which takes them as SQL literals.
+                Dim q = Function(t As TextBox) _Sesion.Db.SQL.PonComillas(t.Text)
+                If Not StrT.Datos.Terceros.Contactos.GrabarNuevo(q(TTercero), q(TCentro), q(TTipo), q(TCodigo), q(TNombre)) Then Return False
                 _CodTercero = TTercero.Text : _CodCentro = TCentro.Text : _TipoTercero = TTipo.Text : _CodContacto = TCodigo.Text
             Else
                 EjecutarParam(_Sesion.Db, "UPDATE " & TablaContactos & " SET NOMBRE=@p4 WHERE TERCERO=@p0 AND CENTRO=@p1 AND TIPO_TER=@p2 AND CODIGO=@p3",

@@ -1,0 +1,34 @@
+Imports Xunit
+''' <summary>
+''' Screens written where the first commit lacked them (issue 31), opened as their callers open them:
+''' the contact dialog of a third party (StrT.Datos.Terceros.Contactos, FTercerosLista's contacts tab).
+''' </summary>
+Public Class PantallasTests
+
+    Private Shared Sub Escribir(f As Object, campo As String, texto As String)
+        DirectCast(Base027.Ctl(f, campo), Control).Text = texto
+    End Sub
+
+    ' A new contact needs its code (refused without it), is saved in TB_TERC_CONTACTOS, and opened
+    ' again by its codes as the list opens it, its name is loaded and an edit updates that row.
+    <Fact>
+    Public Sub Contacto_NuevoYEditado()
+        Using b As New Base027
+            ' The table names that IniciarPrograma reads before any screen opens.
+            GetType(LorvaRa.ModInicio).GetMethod("LeerTablas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+            b.Sql("DELETE FROM TB_TERC_CONTACTOS WHERE TERCERO='T950'")
+            Dim f = b.Mostrar(New StrTrazabilidad.FContacto With {._CodTercero = "T950"})
+            Escribir(f, "TCentro", "C1") : Escribir(f, "TTipo", "C") : Escribir(f, "TNombre", "Ana")
+            Assert.False(CBool(Base027.Llamar(f, "Aceptar")))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_TERC_CONTACTOS WHERE TERCERO='T950'"))
+            Escribir(f, "TCodigo", "K1")
+            Assert.True(CBool(Base027.Llamar(f, "Aceptar")))
+            Assert.Equal("Ana", b.Valor("SELECT NOMBRE FROM TB_TERC_CONTACTOS WHERE TERCERO='T950' AND CENTRO='C1' AND TIPO_TER='C' AND CODIGO='K1'"))
+            Dim g = b.Mostrar(New StrTrazabilidad.FContacto With {._CodTercero = "T950", ._CodCentro = "C1", ._TipoTercero = "C", ._CodContacto = "K1"})
+            Assert.Equal("Ana", DirectCast(Base027.Ctl(g, "TNombre"), TextBox).Text)
+            Escribir(g, "TNombre", "Ana María")
+            Assert.True(CBool(Base027.Llamar(g, "Aceptar")))
+            Assert.Equal("Ana María", b.Valor("SELECT NOMBRE FROM TB_TERC_CONTACTOS WHERE TERCERO='T950' AND CODIGO='K1'"))
+        End Using
+    End Sub
+End Class
