@@ -31,4 +31,23 @@ Public Class PantallasTests
             Assert.Equal("Ana María", b.Valor("SELECT NOMBRE FROM TB_TERC_CONTACTOS WHERE TERCERO='T950' AND CODIGO='K1'"))
         End Using
     End Sub
+
+    ' The payment of a sales invoice (Doc.Fra's cobro, FFraCobro): no amount is refused; a part of
+    ' what is pending is stored in TB_COBROS and the window stays open with the rest pending.
+    <Fact>
+    Public Sub Cobro_ParcialQuedaPendiente()
+        Using b As New Base027
+            GetType(LorvaRa.ModInicio).GetMethod("LeerTablas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+            b.Sql("DELETE FROM TB_COBROS WHERE COD_FACTURA='F950'")
+            Dim f = b.Mostrar(New StrTrazabilidad.FFraCobro With {.z_CodFactura = "F950", .z_Divisa = "EUR", .z_CobroPendiente = 100})
+            Escribir(f, "TImporte", "0")
+            Assert.False(CBool(Base027.Llamar(f, "Aceptar")))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_COBROS WHERE COD_FACTURA='F950'"))
+            Escribir(f, "TImporte", "40")
+            Assert.False(CBool(Base027.Llamar(f, "Aceptar")))
+            Assert.Equal(40.0, CDbl(b.Valor("SELECT SUM(IMPORTE) FROM TB_COBROS WHERE COD_FACTURA='F950'")), 2)
+            Assert.Equal(60.0, f.z_CobroPendiente, 2)
+            Assert.Equal("60.00", DirectCast(Base027.Ctl(f, "TImporte"), TextBox).Text.Replace(",", "."))
+        End Using
+    End Sub
 End Class
