@@ -1186,6 +1186,7 @@ CREATE TABLE MV_ClasifEdad (
     Sexo varchar(2),
     Pais varchar(3),
     MesesHasta int,
+    DiasHasta int,
     Observacion text,
     CodArticulo varchar(7),
     X_Sexo varchar(2),

@@ -49,6 +49,30 @@ Namespace StrTrazabilidad
             Close()
         End Sub
 
+        ''' <summary>Selección > Comenzar matanza: the selected pending lots go to "E" (en matanza), their animals get today's slaughter date and the next slaughter orders.</summary>
+        Private Sub SeleccionComenzarMatanzaMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionComenzarMatanzaMenuItem.Click
+            Try
+                Dim Ids = StrT.Datos.Grid.Seleccion(_StrGrid)
+                If Ids Is Nothing OrElse Ids.Length = 0 Then Return
+                Dim Orden As Integer = StrT.Doc.MatV.Partidas.UltimoOrdenMatanza(False)
+                For Each Id In Ids
+                    If StrT.Doc.MatV.Partidas.DimeValorCampo(CInt(Id), "Estado") <> "P" Then
+                        MsgBox("La partida " & Id & " no está PENDIENTE y no puede comenzar la matanza")
+                        Continue For
+                    End If
+                    EjecutarParam(_Sesion.Db, "UPDATE MV_Partidas SET Estado='E' WHERE Id=@p0", CInt(Id))
+                    Dim Lineas As DataTable = _Sesion.Db.DataTable("SELECT Linea FROM MV_PartidasLin WHERE Id=" & CInt(Id) & " AND OrdenMatanza IS NULL AND COALESCE(BajaAnteMortem,0)=0 ORDER BY Linea")
+                    For Each r As DataRow In Lineas.Rows
+                        Orden += 1
+                        EjecutarParam(_Sesion.Db, "UPDATE MV_PartidasLin SET OrdenMatanza=@p2,FechaMatanza=@p3 WHERE Id=@p0 AND Linea=@p1", CInt(Id), CInt(r(0)), Orden, Today)
+                    Next
+                Next
+                RellenaLista()
+            Catch ex As Exception
+                SW.Util.MostrarError(ex, "")
+            End Try
+        End Sub
+
     End Class
 
 End Namespace

@@ -46,6 +46,11 @@ Namespace StrTrazabilidad
             End Try
         End Function
 
+        ''' <summary>The list of the filter, on opening and on Rehacer lista.</summary>
+        Private Sub FMatVRomaneo_Load(sender As Object, e As EventArgs) Handles Me.Load, TSB_RehacerLista.Click
+            RellenaLv()
+        End Sub
+
         ''' <summary>The rows chosen in the list.</summary>
         Private Function Seleccion() As DataTable
             Return _StrGrid.Seleccion()
