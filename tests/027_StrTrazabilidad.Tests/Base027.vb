@@ -113,6 +113,19 @@ Public Class Base027
         Return f.GetType().GetMethod(nombre, bf).Invoke(f, args)
     End Function
 
+    ' A device stand-in of stubs/ (its own process), ready once it has said where it listens; its
+    ' output and errors are its own, so a run that ends it early leaves no pipe of the runner open.
+    Public Shared Function StandIn(nombre As String, argumentos As String) As Process
+        Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", nombre, "bin", "Debug", nombre & ".exe"))
+        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & argumentos) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        p.StandardOutput.ReadLine()
+        Return p
+    End Function
+
+    Public Shared Sub Parar(p As Process)
+        If Not p.HasExited Then p.Kill()
+    End Sub
+
     ' Shows a form as the program does without a parent, and disposes it with the test.
     Public Function Mostrar(Of T As Form)(f As T) As T
         _formularios.Add(f)

@@ -7,13 +7,6 @@ Imports System.IO
 ''' </summary>
 Public Class ComprasTests
 
-    Private Shared Function StandIn(nombre As String, argumentos As String) As Process
-        Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", nombre, "bin", "Debug", nombre & ".exe"))
-        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & argumentos) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-        p.StandardOutput.ReadLine()
-        Return p
-    End Function
-
     ' Supplier PC1 (type PRC) and the counter of the reception's order series PA.
     Private Shared Sub Datos(b As Base027)
         b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='PRC'")
@@ -34,8 +27,8 @@ Public Class ComprasTests
     Public Sub Recepcion_DosPesadas_ElDocumentoDeCompraLasMuestra_GrabadoYReabierto()
         Using b As New Base027
             Dim carpeta = Path.Combine(Path.GetTempPath(), "alc-etiquetas-" & Guid.NewGuid.ToString("N"))
-            Dim bascula = StandIn("BasculaTcp", "5031 12.5")
-            Dim etiquetadora = StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 12.5")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
             Try
                 Datos(b)
                 b.Dialogos.Respuesta = DialogResult.Yes
@@ -96,8 +89,8 @@ Public Class ComprasTests
                 Assert.True(vistos.Count = 2, String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Equal({"Proveedor Compras|ALB-31|CANAL:12.5,CUARTO:12.5|0.00", "Proveedor Compras|ALB-31|CANAL:12.5,CUARTO:12.5|50.00"}, vistos)
             Finally
-                If Not bascula.HasExited Then bascula.Kill()
-                If Not etiquetadora.HasExited Then etiquetadora.Kill()
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
             End Try
         End Using
     End Sub

@@ -81,13 +81,6 @@ Public Class ExpedicionTests
         End Using
     End Sub
 
-    Private Shared Function StandIn(nombre As String, argumentos As String) As Process
-        Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", nombre, "bin", "Debug", nombre & ".exe"))
-        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & argumentos) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-        p.StandardOutput.ReadLine()
-        Return p
-    End Function
-
     ' The order of CX1 with its two lines, served in FOpPesaje as INICIAR:EXPEDICION:PESAJE opens it
     ' for the order: one box of each line weighed on workstation 001's scale and labelled; then
     ' closed.
@@ -95,8 +88,8 @@ Public Class ExpedicionTests
     Public Sub ExpedicionPesaje_CajasPesadasYEtiquetadas_PasanAlAlbaranQueSeCierra()
         Using b As New Base027
             Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "exp-etiquetas-" & Guid.NewGuid.ToString("N"))
-            Dim bascula = StandIn("BasculaTcp", "5031 6.5")
-            Dim etiquetadora = StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 6.5")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
             Try
                 Dim f = Pedido(b, {"AX1", "2", "10"}, {"AX2", "1", "4"})
                 Dim cod = f._CodigoPedido
@@ -147,8 +140,8 @@ Public Class ExpedicionTests
                 Assert.NotEqual("", b.Valor("SELECT FECHA_CIERRE FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
             Finally
                 b.Sql("DELETE FROM TB_CONFIG WHERE Parametro IN ('AlbVCrearPedNoServ','AlbVCrearPedUdNoServ')")
-                bascula.Kill()
-                etiquetadora.Kill()
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
             End Try
         End Using
     End Sub

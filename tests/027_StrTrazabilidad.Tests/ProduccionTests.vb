@@ -8,21 +8,14 @@ Imports System.IO
 ''' </summary>
 Public Class ProduccionTests
 
-    Private Shared Function StandIn(nombre As String, argumentos As String) As Process
-        Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", nombre, "bin", "Debug", nombre & ".exe"))
-        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & argumentos) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-        p.StandardOutput.ReadLine()
-        Return p
-    End Function
-
     <Fact>
     Public Sub PiezasPesadasEnLaBasculaDelPuesto_SeGrabanYEtiquetan()
         Using b As New Base027
             ' Workstation 001's scale and label printer as the data ships them (the core keeps the
             ' workstation's scale once read).
             Dim carpeta = Path.Combine(Path.GetTempPath(), "mat-etiquetas-" & Guid.NewGuid.ToString("N"))
-            Dim bascula = StandIn("BasculaTcp", "5031 7.25")
-            Dim etiquetadora = StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 7.25")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
             Try
                 b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('LOMO','PALETA')")
                 b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('LOMO', 'Lomo', 0)")
@@ -61,8 +54,8 @@ Public Class ProduccionTests
                 Dim etiquetas = Directory.GetFiles(carpeta).OrderBy(Function(a) a).Select(Function(a) File.ReadAllText(a)).ToArray()
                 Assert.Equal({"^XA^FDLOMO 001^FS^XZ", "^XA^FDPALETA 001^FS^XZ"}, etiquetas)
             Finally
-                bascula.Kill()
-                etiquetadora.Kill()
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
             End Try
         End Using
     End Sub

@@ -6,13 +6,6 @@ Imports Xunit
 ' classified and weighed on workstation 001's TCP scale and shows in the romaneo.
 Public Class VacunoTests
 
-    Private Shared Function StandIn(nombre As String, argumentos As String) As Process
-        Dim exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", nombre, "bin", "Debug", nombre & ".exe"))
-        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & argumentos) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-        p.StandardOutput.ReadLine()
-        Return p
-    End Function
-
     ' The lots list filtered on one farmer, all its lots chosen, Selección > Comenzar matanza.
     Private Shared Sub ComenzarMatanza(lista As Form, tercero As String)
         DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = tercero
@@ -24,7 +17,7 @@ Public Class VacunoTests
     <Fact>
     Public Sub PartidaDeVacuno_SeSacrificaClasificaYPesaEnLaBascula_YSaleEnElRomaneo()
         Using b As New Base027
-            Dim bascula = StandIn("BasculaTcp", "5031 312.5")
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 312.5")
             Try
                 b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='GAN'")
                 b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('GAN', 'Ganaderos', 'P')")
@@ -94,7 +87,7 @@ Public Class VacunoTests
                 Assert.Equal(2, filas.Count)
                 Assert.Contains(filas, Function(f) f.StartsWith("ES330000001|R3|312.5"))
             Finally
-                bascula.Kill()
+                Base027.Parar(bascula)
             End Try
         End Using
     End Sub
