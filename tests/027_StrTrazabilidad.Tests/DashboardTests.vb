@@ -15,13 +15,6 @@ Public Class DashboardTests
                                       End Sub
     End Sub
 
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
-        For Each h As Control In c.Controls
-            Yield h
-            For Each n In Todos(h) : Yield n : Next
-        Next
-    End Function
-
     <Fact>
     Public Sub OpcionUno_AbreLaListaYElTableroMuestraLasFilasDeSuOrigen()
         Using b As New Base027
@@ -47,7 +40,7 @@ Public Class DashboardTests
             Base027.Clic(Base027.Ctl(lista, "BAbrir"))
             Dim d = Application.OpenForms.OfType(Of ZalsaNia.XF_Dashboard).Single
             Base027.Clic(Base027.Ctl(d, "BCargarDashboard"))
-            Dim filas = Todos(d).OfType(Of DataGridView).Single.Rows.Cast(Of DataGridViewRow)
+            Dim filas = CerradorDialogos.Todos(d).OfType(Of DataGridView).Single.Rows.Cast(Of DataGridViewRow)
             Assert.Contains(filas, Function(r) CStr(r.Cells("COD_TERCERO").Value) = "T-DASH" AndAlso CStr(r.Cells("NOMBRE").Value) = "Carnicas Martin")
             d.Close() : lista.Close()
             b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO = 'T-DASH'")

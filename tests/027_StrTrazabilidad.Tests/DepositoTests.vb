@@ -122,7 +122,7 @@ Public Class DepositoTests
                                                    DirectCast(Base027.Ctl(f, "TSerie"), Control).Text = "D"
                                                    DirectCast(Base027.Ctl(f, "TDesde"), DateTimePicker).Value = Today.AddDays(-1)
                                                    DirectCast(Base027.Ctl(f, "THasta"), DateTimePicker).Value = Today
-                                                   Base027.Clic(Todos(f).First(Function(c) c.Text = "Generar"))
+                                                   Base027.Clic(CerradorDialogos.Todos(f).First(Function(c) c.Text = "Generar"))
                                                    f.Close()
                                                End Sub
             Base027.Llamar(m, "GeneraciónDeFacturasToolStripMenuItem_Click", m, EventArgs.Empty)
@@ -200,13 +200,6 @@ Public Class DepositoTests
             Assert.Equal("Cajas", b.Valor("SELECT DESCRIPCION FROM TB_ETIQUETAS WHERE COD_ETIQUETA='E1'"))
         End Using
     End Sub
-
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
-        For Each h As Control In c.Controls
-            Yield h
-            For Each n In Todos(h) : Yield n : Next
-        Next
-    End Function
 
     ' A3's system and company databases (the A3ERP stand-in's scripts, GO between batches).
     Private Shared Sub CrearA3()

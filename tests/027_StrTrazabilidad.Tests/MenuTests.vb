@@ -7,22 +7,10 @@
 Public Class MenuTests
 
     ' The sign-in window answered as a user does.
-    Private Shared Sub Entrar(w As Form, usuario As String, clave As String)
-        Base027.Ctl(w, "TUsuario").Text = usuario
-        Base027.Ctl(w, "TPassWord").Text = clave
-        Base027.Clic(Base027.Ctl(w, "BEntrar"))
-    End Sub
-
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
-        For Each h As Control In c.Controls
-            Yield h
-            For Each n In Todos(h) : Yield n : Next
-        Next
-    End Function
 
     ' An input box (VB's InputBox or SW's XF_Inputbox) answered with a text.
     Private Shared Sub Responder(w As Form, texto As String)
-        Todos(w).OfType(Of TextBox).First.Text = texto
+        CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
         If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
     End Sub
 
@@ -39,9 +27,9 @@ Public Class MenuTests
                                                             ventanas += 1
                                                             b.Dialogos.Acciones("FrmUsuarioPassword") = Sub(w2)
                                                                                                             ventanas += 1
-                                                                                                            Entrar(w2, "ADMIN", "admin")
+                                                                                                            Base027.Entrar(w2, "ADMIN", "admin")
                                                                                                         End Sub
-                                                            Entrar(w, "ADMIN", "malo")
+                                                            Base027.Entrar(w, "ADMIN", "malo")
                                                         End Sub
             Base027.Clic(Base027.Ctl(f, "CambiarUsuarioMenuItem"))
             ' The wrong password brings the sign-in window back.
@@ -64,7 +52,7 @@ Public Class MenuTests
 
             b.Dialogos.Acciones("FConexionSeleccionar") = Sub(w)
                                                               DirectCast(Base027.Ctl(w, "LV"), ListView).Items(0).Selected = True
-                                                              b.Dialogos.Acciones("FrmUsuarioPassword") = Sub(w2) Entrar(w2, "ADMIN", "admin")
+                                                              b.Dialogos.Acciones("FrmUsuarioPassword") = Sub(w2) Base027.Entrar(w2, "ADMIN", "admin")
                                                               b.Dialogos.Acciones("FEmpresaSeleccionar") = Sub(w3) Base027.Llamar(w3, "Aceptar")
                                                               Base027.Llamar(w, "PulsarAceptar")
                                                           End Sub
@@ -99,7 +87,7 @@ Public Class MenuTests
             ' The program's sign-in, as the user just made.
             Dim dbS As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Sistema", "Sistema")
             Assert.True(dbS.Conectar())
-            b.Dialogos.Acciones("FrmUsuarioPassword") = Sub(w) Entrar(w, "OPER1", "clave1")
+            b.Dialogos.Acciones("FrmUsuarioPassword") = Sub(w) Base027.Entrar(w, "OPER1", "clave1")
             Dim ident = CalriRia.__Core.__IdentificacionStrTrazabilidad(dbS, "")
             Assert.True(ident.Usuario.Autenticado)
             Assert.Equal("OPER1", ident.Usuario.Codigo)
@@ -117,7 +105,7 @@ Public Class MenuTests
                 b.Dialogos.Acciones("FParametros") = Sub(w)
                                                          DirectCast(Base027.Ctl(w, "TParametro"), TextBox).Text = "PruebaAdm"
                                                          b.Dialogos.Acciones("XF_Inputbox") = Sub(i) Responder(i, valor)
-                                                         Base027.Clic(Todos(w).First(Function(c) c.Text = "Nuevo"))
+                                                         Base027.Clic(CerradorDialogos.Todos(w).First(Function(c) c.Text = "Nuevo"))
                                                          w.Close()
                                                      End Sub
                 Base027.Clic(Base027.Ctl(f, "ParametrizacionMenuItem"))

@@ -46,7 +46,7 @@ Public Class CerradorDialogos
         Next
     End Sub
 
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+    Public Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
         For Each h As Control In c.Controls
             Yield h
             For Each n In Todos(h) : Yield n : Next
