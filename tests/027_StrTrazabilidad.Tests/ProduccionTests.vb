@@ -90,6 +90,9 @@ Public Class ProduccionTests
             b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='G01'")
             b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE) VALUES ('G01', 'Ganadero 1')")
             ' The lots' counter, as the answer "X-0" to the program's question for a missing one makes it.
+            ' The lots list holds this test's lot alone (other tests leave theirs).
+            b.Sql("DELETE FROM MV_PartidasLin")
+            b.Sql("DELETE FROM MV_Partidas")
             b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='MP'")
             b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('MP', 'EMP1', '01', '" & Today.Year & "', 'MV', 0)")
             Dim lineas As Integer = 0
