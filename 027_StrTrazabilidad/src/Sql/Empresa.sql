@@ -445,7 +445,33 @@ CREATE TABLE EDI_RecAdvCab (
     IdCabecera int,
     FechaRec datetime,
     NumAlbaran int,
-    NumPedido int
+    NumPedido int,
+    NumConfirmacion varchar(35),
+    Original bit,
+    FechaDoc datetime,
+    NumAviso varchar(35),
+    Origen varchar(35),
+    Destino varchar(35),
+    Cliente varchar(35),
+    Departamento varchar(35),
+    Proveedor varchar(35),
+    Receptor varchar(35),
+    Muelle varchar(35),
+    Entrega varchar(35),
+    Expedidor varchar(35),
+    Contacto varchar(35),
+    Telefono varchar(35),
+    Fax varchar(35),
+    Email varchar(35),
+    TipoTte varchar(35),
+    MedioTte varchar(35),
+    EanTte varchar(35),
+    Matricula varchar(35),
+    FechaValoracion datetime,
+    FechaCarga datetime,
+    EanAQSFactura varchar(35),
+    FechaPedido datetime,
+    FechaAlbaran datetime
 );
 
 CREATE TABLE EDI_RecAdvCan (
@@ -456,7 +482,15 @@ CREATE TABLE EDI_RecAdvCan (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
-    Observacion text
+    Observacion text,
+    IdCabecera int,
+    IdEmbalaje varchar(35),
+    IdLinea varchar(35),
+    Calif varchar(35),
+    Cantidad decimal(18,4),
+    DiscRep varchar(35),
+    Razon varchar(35),
+    UmCant varchar(35)
 );
 
 CREATE TABLE EDI_RecAdvEmb (
@@ -467,7 +501,12 @@ CREATE TABLE EDI_RecAdvEmb (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
-    Observacion text
+    Observacion text,
+    IdCabecera int,
+    IdEmbalaje varchar(35),
+    Cps varchar(35),
+    CpsPadre varchar(35),
+    CantEmb decimal(18,4)
 );
 
 CREATE TABLE EDI_RecAdvLin (
@@ -482,7 +521,57 @@ CREATE TABLE EDI_RecAdvLin (
     IdCabecera int,
     CANTACEPTADA varchar(50),
     RefCliente varchar(50),
-    Ean varchar(20)
+    Ean varchar(20),
+    IdEmbalaje varchar(35),
+    IdLinea varchar(35),
+    VPromocional varchar(35),
+    RefProveedor varchar(35),
+    Familia varchar(35),
+    Barra varchar(35),
+    Talla varchar(35),
+    Lote varchar(35),
+    Serie varchar(35),
+    NumExp varchar(35),
+    Descripcion varchar(70),
+    TipoArticulo varchar(35),
+    FechaRecepcion datetime,
+    NumAviso varchar(35),
+    NumAlbaran varchar(35),
+    NumPedido varchar(35),
+    Marcas1 varchar(35),
+    Marcas2 varchar(35),
+    Marcas3 varchar(35),
+    Marcas4 varchar(35),
+    Marcas5 varchar(35),
+    SSCC1 varchar(70),
+    SSCC2 varchar(70),
+    SSCC3 varchar(70),
+    SSCC4 varchar(70),
+    SSCC5 varchar(70),
+    LOTE1 varchar(35),
+    LOTE2 varchar(35),
+    LOTE3 varchar(35),
+    LOTE4 varchar(35),
+    LOTE5 varchar(35),
+    CantPedida decimal(18,4),
+    UdPed varchar(35),
+    CantEnviada decimal(18,4),
+    UdEnv varchar(35),
+    CantEntregada decimal(18,4),
+    UdEnt varchar(35),
+    UdAcep varchar(35),
+    CantDevuelta decimal(18,4),
+    MotivoDevolucion varchar(35),
+    CantDestruida decimal(18,4),
+    MotivoDestruccion varchar(35),
+    CantDiferencia decimal(18,4),
+    MotivoDiferencia varchar(35),
+    CantRecibida decimal(18,4),
+    UdRec varchar(35),
+    CantUdExp decimal(18,4),
+    UdExp varchar(35),
+    CantUdBase decimal(18,4),
+    UdBase varchar(35)
 );
 
 CREATE TABLE EDI_RecAdvObs (
@@ -494,7 +583,13 @@ CREATE TABLE EDI_RecAdvObs (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
-    IdCabecera int
+    IdCabecera int,
+    IdObs varchar(35),
+    Texto1 varchar(70),
+    Texto2 varchar(70),
+    Texto3 varchar(70),
+    Texto4 varchar(70),
+    Texto5 varchar(70)
 );
 
 CREATE TABLE ELEM_PROC (

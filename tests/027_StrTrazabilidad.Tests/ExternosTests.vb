@@ -1,0 +1,147 @@
+Imports System.IO
+
+''' <summary>
+''' The outside systems of 027 through the paths its INICIAR options take: EDI (Edicom ORDERS and
+''' RECADV files in the folder the parameters name), SGI (its database on the SQL Server stand-in),
+''' and the rules and error paths those imports rest on. Files are written in the fixed-position
+''' layout the importers read.
+''' </summary>
+Public Class ExternosTests
+
+    Private Shared ReadOnly Carpeta As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EDI")
+
+    Private Shared Sub Parametros(b As Base027, ParamArray pv()() As String)
+        For Each p In pv
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='" & p(0) & "'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('" & p(0) & "', '" & p(1) & "', '*', '*', '*')")
+        Next
+        b.ST.Core.IniciarParametros = True
+    End Sub
+
+    ' A fixed-position record: each (1-based position, text) placed over spaces.
+    Private Shared Function Registro(largo As Integer, ParamArray campos() As Object) As String
+        Dim c = New String(" "c, largo).ToCharArray
+        For i = 0 To campos.Length - 1 Step 2
+            Dim t = CStr(campos(i + 1))
+            t.CopyTo(0, c, CInt(campos(i)) - 1, t.Length)
+        Next
+        Return New String(c)
+    End Function
+
+    ' Customer CE1 (buyer EAN 8400000000017, tariff none), articles ED1 (EAN 8410000000019) and
+    ' ED002, the company's own EAN on its delegation, and the EDI files' parameters.
+    Private Shared Sub DatosEdi(b As Base027)
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='CLE'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('CLE', 'Clientes EDI', 'C', 'A')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='CE1'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION, EDI_EANCOMPRADOR) VALUES ('CE1', 'Cliente EDI', 'CLE', 'A', '8400000000017')")
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('ED1','ED002')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, COD_EAN, CH_VENTAS, TIPO_PRECIO) VALUES ('ED1', 'Lomo EDI', '8410000000019', 1, 0)")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_VENTAS, TIPO_PRECIO) VALUES ('ED002', 'Paleta EDI', 1, 0)")
+        b.Sql("UPDATE TB_DELEGACIONES SET EAN='8400000000994' WHERE Empresa='EMP1' AND Delegacion='01'")
+        Dim docs = b.ST.Core.Empresa.Docs
+        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CE1')")
+        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CE1'")
+        If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
+        Directory.CreateDirectory(Carpeta)
+        Parametros(b, {"EdiCom_PedArchCabec", Path.Combine(Carpeta, "ORDERS_CAB.TXT")}, {"EdiCom_PedArchLin", Path.Combine(Carpeta, "ORDERS_LIN.TXT")},
+                   {"EdiPedVPrecioArchivo", "1"})
+    End Sub
+
+    ' An ORDERS header (number, type, reference, dates yyyyMMdd, buyer and delivery EANs, supplier
+    ' EAN) and its lines (number, line, article EAN or our reference, quantity, unit, price x1000).
+    Private Shared Sub Orders(numero As String, tipo As String, eanCliente As String)
+        File.WriteAllText(Path.Combine(Carpeta, "ORDERS_CAB.TXT"),
+                          Registro(400, 1, numero.PadLeft(8), 9, tipo, 15, "REF-" & numero, 30, "20261212", 42, "20261212",
+                                   147, eanCliente, 164, eanCliente, 249, "8400000000994") & vbCrLf)
+        File.WriteAllText(Path.Combine(Carpeta, "ORDERS_LIN.TXT"),
+                          Registro(410, 1, numero.PadLeft(8), 9, "00001", 14, "8410000000019", 257, "12.5", 272, "KGM", 354, "00007500") & vbCrLf &
+                          Registro(410, 1, numero.PadLeft(8), 9, "00002", 82, "ED002", 257, "3", 272, "PCE", 354, "00004200") & vbCrLf)
+    End Sub
+
+    ' INICIAR:PEDV:EDI's path: the order in the ORDERS files becomes a sales order of the customer
+    ' whose buyer EAN it names, one line per file line at the file's prices, and the files are
+    ' renamed as done.
+    <Fact>
+    Public Sub PedidosEdi_ImportaElPedidoDeLosArchivos()
+        Using b As New Base027
+            DatosEdi(b)
+            Orders("4711", "220", "8400000000017")
+            Assert.True(StrTrazabilidad.StrT.Doc.Edi.ImportarPedidosEdi(True), String.Join(" / ", b.Dialogos.Vistos))
+            Dim docs = b.ST.Core.Empresa.Docs
+            Dim cod = "0004711" & Format(Now, "ddMMyy") & "00"
+            Assert.Equal("CE1", b.Valor("SELECT COD_TERCERO FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
+            Assert.Equal("REF-4711", b.Valor("SELECT REF_PED_CLIENTE FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
+            Dim t = b.ST.Core.dbE.DataTable("SELECT COD_ARTICULO, UDS, PESO, PRECIO FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "' ORDER BY COD_ARTICULO")
+            Assert.Equal({"ED002", "ED1"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+            Assert.Equal(3.0, CDbl(t.Rows(0)("UDS")), 3)
+            Assert.Equal(12.5, CDbl(t.Rows(1)("PESO")), 3)
+            Assert.Equal(4.2, CDbl(t.Rows(0)("PRECIO")), 3)
+            Assert.Equal(7.5, CDbl(t.Rows(1)("PRECIO")), 3)
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_ALBV_CAB_BUZON"))
+            Assert.False(File.Exists(Path.Combine(Carpeta, "ORDERS_CAB.TXT")))
+            Assert.Equal(2, Directory.GetFiles(Carpeta, "ORDERS_*.TXT*.txt").Length)
+        End Using
+    End Sub
+
+    ' A buyer EAN that no customer has: the run is cancelled, no order is made, the mailbox is
+    ' emptied and the files go back under their names for the next run.
+    <Fact>
+    Public Sub PedidosEdi_ClienteDesconocido_NoImportaYDejaLosArchivos()
+        Using b As New Base027
+            DatosEdi(b)
+            Orders("4712", "220", "8400000009999")
+            Assert.False(StrTrazabilidad.StrT.Doc.Edi.ImportarPedidosEdi(True))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE REF_PED_CLIENTE='REF-4712'"))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_ALBV_CAB_BUZON"))
+            Assert.True(File.Exists(Path.Combine(Carpeta, "ORDERS_CAB.TXT")))
+            Assert.True(File.Exists(Path.Combine(Carpeta, "ORDERS_LIN.TXT")))
+        End Using
+    End Sub
+
+    ' A RECADV (receipt advice) of delivery note ALB-RC1: header (type 352), one package and the
+    ' line of article EAN 8410000000019 ordered 12, accepted 10.
+    Private Shared Sub RecAdv(b As Base027, tipo As String)
+        If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
+        Directory.CreateDirectory(Carpeta)
+        b.Sql("DELETE FROM EDI_RecAdvCab")
+        b.Sql("DELETE FROM EDI_RecAdvLin")
+        Parametros(b, {"EdiCom_RecAdvCab", Path.Combine(Carpeta, "RECADV_CAB.TXT")}, {"EdiCom_RecAdvEmb", Path.Combine(Carpeta, "RECADV_EMB.TXT")},
+                   {"EdiCom_RecAdvLin", Path.Combine(Carpeta, "RECADV_LIN.TXT")}, {"Edicom_RecAdvLogFile", Path.Combine(Carpeta, "..", "RecAdv.log")})
+        File.WriteAllText(Path.Combine(Carpeta, "RECADV_CAB.TXT"),
+                          Registro(560, 1, "7", 11, "RC-7", 46, tipo, 49, "9", 52, "202612121000", 64, "202612121000", 111, "77", 146, "4711",
+                                   181, "8400000000017", 249, "8400000000994") & vbCrLf)
+        File.WriteAllText(Path.Combine(Carpeta, "RECADV_EMB.TXT"), Registro(60, 1, "7", 11, "1", 21, "1", 45, "1") & vbCrLf)
+        File.WriteAllText(Path.Combine(Carpeta, "RECADV_LIN.TXT"),
+                          Registro(1330, 1, "7", 11, "1", 21, "1", 31, "8410000000019", 254, "Lomo EDI", 374, "77", 1144, "12", 1189, "10", 1258, "10") & vbCrLf)
+    End Sub
+
+    ' INICIAR:ALBV:EDI's path: the receipt advice's header and line are stored for matching with
+    ' the delivery note, and the files are renamed as done.
+    <Fact>
+    Public Sub RecAdvEdi_ImportaLaConfirmacionDeRecepcion()
+        Using b As New Base027
+            RecAdv(b, "352")
+            Assert.True(StrTrazabilidad.StrT.Doc.Edi.ImportarConfirmacionRecepcionEdi(Nothing), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("77", b.Valor("SELECT NumAlbaran FROM EDI_RecAdvCab WHERE IdCabecera=7"))
+            Assert.Equal("10", b.Valor("SELECT CantAceptada FROM EDI_RecAdvLin WHERE IdCabecera=7 AND Ean='8410000000019'"))
+            Assert.Empty(Directory.GetFiles(Carpeta, "RECADV_???.TXT"))
+        End Using
+    End Sub
+
+    ' A header of another type than 352 is refused: nothing stored, and its claimed files ("-")
+    ' stop the next run until someone deals with them.
+    <Fact>
+    Public Sub RecAdvEdi_TipoQueNoEsRecadv_NoGrabaYBloqueaLaSiguiente()
+        Using b As New Base027
+            RecAdv(b, "351")
+            Assert.False(StrTrazabilidad.StrT.Doc.Edi.ImportarConfirmacionRecepcionEdi(Nothing))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM EDI_RecAdvCab"))
+            Assert.True(File.Exists(Path.Combine(Carpeta, "RECADV_CAB.TXT-")))
+            File.WriteAllText(Path.Combine(Carpeta, "RECADV_CAB.TXT"), File.ReadAllText(Path.Combine(Carpeta, "RECADV_CAB.TXT-")).Replace("351", "352"))
+            Assert.False(StrTrazabilidad.StrT.Doc.Edi.ImportarConfirmacionRecepcionEdi(Nothing))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM EDI_RecAdvCab"))
+        End Using
+    End Sub
+
+End Class
