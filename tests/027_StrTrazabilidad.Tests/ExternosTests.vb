@@ -144,4 +144,51 @@ Public Class ExternosTests
         End Using
     End Sub
 
+    ' SGI's database (stubs/SGI) made afresh, and the company's StrSincro template SGI1 that the
+    ' parameter AlbVSincroSGI names: each order (alias C, as the export's condition names it) into
+    ' SGI's PEDIDOS_STR, the order marked FechaSincroSGI once inserted.
+    Private Shared Sub DatosSgi(b As Base027)
+        Dim stubs = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "SGI"))
+        Base027.Crear(stubs, "SGI", "SGI.sql")
+        Dim db = b.ST.Core.dbE
+        Assert.True(StrSincro.ClSincro.ComprobarEstructura(db))
+        For Each t In {"ZS_SINCRO_CAB", "ZS_SINCRO_SECC", "ZS_SINCRO_OBJ"}
+            b.Sql("DELETE FROM " & t & " WHERE CODIGO='SGI1'")
+        Next
+        db.NuevoRegistro("ZS_SINCRO_CAB", {"CODIGO", "NOMBRE", "CONEX_TIPO", "DEST_TIPO", "DEST_CADENA", "COMPROBAR_EXISTE", "DUPL_REEMPLAZAR"},
+                         {"SGI1", "Pedidos a SGI", 0, 1, "server=localhost;database=SGI", True, True})
+        db.NuevoRegistro("ZS_SINCRO_SECC", {"CODIGO", "SECCION", "NOMBRE", "ORDEN", "TIPO", "CAMPOS1", "TABLAS", "TABLA_DESTINO", "TIPO_DATOS", "CAMPOS_CLAVE_OR", "CAMPOS_CLAVE_DS", "ACC_INSERTADO"},
+                         {"SGI1", 1, "Pedidos", 1, "N", "C.COD_PEDIDO,C.COD_TERCERO,C.FECHA_ENTREGA,C.REF_PED_CLIENTE", "TB_PEDIDOS C", "PEDIDOS_STR", "L", "COD_PEDIDO", "COD_PEDIDO", "FechaSincroSGI={NOW_H}"})
+        db.NuevoRegistro("ZS_SINCRO_OBJ", {"CODIGO", "SECCION", "OBJETO", "ORDEN", "CAMPO_ORIGEN", "TIPO"}, {"SGI1", 1, 1, 1, "*", "C"})
+        b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO='SGI-0001'")
+        b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, COD_TERCERO, FECHA_ENTREGA, REF_PED_CLIENTE) VALUES ('SGI-0001', '00909', '2026-12-16', 'ROSS-1')")
+    End Sub
+
+    ' INICIAR:PEDV:SGI_ROSS's export of an open order: the template copies it into SGI's database
+    ' and marks it as sent, so the option's next run leaves it out.
+    <Fact>
+    Public Sub SgiRoss_ExportaElPedidoASgi()
+        Using b As New Base027
+            DatosSgi(b)
+            Parametros(b, {"AlbVSincroSGI", "SGI1"}, {"AlbVSincroROSS", ""})
+            Dim lista As New SW.FListaMensajes
+            Assert.True(StrTrazabilidad.StrT.Doc.PedV.ExportarSgiRoss("SGI-0001", lista))
+            Dim sgi As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=localhost;database=SGI", "SGI")
+            Assert.Equal("ROSS-1", sgi.DimeValorCampo("SELECT REF_PED_CLIENTE FROM PEDIDOS_STR WHERE COD_PEDIDO='SGI-0001'").ToString)
+            sgi.Conexion.Close()
+            Assert.NotEqual("", b.Valor("SELECT FechaSincroSGI FROM TB_PEDIDOS WHERE COD_PEDIDO='SGI-0001'"))
+        End Using
+    End Sub
+
+    ' With no template named for SGI or ROSS nothing is sent and the log says which is missing.
+    <Fact>
+    Public Sub SgiRoss_SinPlantilla_NoExporta()
+        Using b As New Base027
+            Parametros(b, {"AlbVSincroSGI", ""}, {"AlbVSincroROSS", ""})
+            Dim lista As New SW.FListaMensajes
+            Assert.False(StrTrazabilidad.StrT.Doc.PedV.ExportarSgiRoss("SGI-0001", lista))
+            Assert.Contains("No se ha definido la plantilla", lista.TextoLineas)
+        End Using
+    End Sub
+
 End Class

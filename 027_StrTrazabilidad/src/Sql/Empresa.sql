@@ -4539,6 +4539,8 @@ CREATE TABLE TB_PEDIDOS (
     COD_TERCERO varchar(20),
     TIPO_TERCERO varchar(20),
     SIGES_CDDELEGA varchar(50),
+    FechaSincroSGI datetime,
+    FechaSincroROSS datetime,
     REF_PED_CLIENTE varchar(50),
     COD_FACTURA varchar(20),
     ANULADO_POR varchar(50),
