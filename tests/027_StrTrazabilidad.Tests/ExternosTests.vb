@@ -56,7 +56,7 @@ Public Class ExternosTests
                                    147, eanCliente, 164, eanCliente, 249, "8400000000994") & vbCrLf)
         File.WriteAllText(Path.Combine(Carpeta, "ORDERS_LIN.TXT"),
                           Registro(410, 1, numero.PadLeft(8), 9, "00001", 14, "8410000000019", 257, "12.5", 272, "KGM", 354, "00007500") & vbCrLf &
-                          Registro(410, 1, numero.PadLeft(8), 9, "00002", 82, "ED002", 257, "3", 272, "PCE", 354, "00004200") & vbCrLf)
+                          Registro(410, 1, numero.PadLeft(8), 9, "00002", 82, "ED002", 257, "3.0", 272, "PCE", 354, "00004200") & vbCrLf)
     End Sub
 
     ' INICIAR:PEDV:EDI's path: the order in the ORDERS files becomes a sales order of the customer
