@@ -191,4 +191,37 @@ Public Class ExternosTests
         End Using
     End Sub
 
+    ' The KJ host's database (stubs/KJ) with two weighings of line 12: one of product 501 (article
+    ' KJ1) and one of a product no article has.
+    Private Shared Function DatosKj(b As Base027) As SW.__DB
+        Dim stubs = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "KJ"))
+        Base027.Crear(stubs, "KJ", "KJ.sql")
+        Dim kj As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=localhost;database=KJ", "KJ")
+        kj.EjecutarSql("INSERT INTO t_Host_ExportProductionStatistics (ID, Resource, ProductID, ProductName, BatchName, Amount, ProductionDate) VALUES (1, '12', '501', 'LOMO KJ', 'L2026', 9.75, '2026-12-14')", False)
+        kj.EjecutarSql("INSERT INTO t_Host_ExportProductionStatistics (ID, Resource, ProductID, ProductName, BatchName, Amount, ProductionDate) VALUES (2, '12', '999', 'DESCONOCIDO', 'L2026', 5, '2026-12-14')", False)
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='KJ1'")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, KJ_ProductId, TIPO_PRECIO) VALUES ('KJ1', 'Lomo KJ', '501', 0)")
+        b.Sql("DELETE FROM ELEM_RECEPCION WHERE COD_ARTICULO='KJ1'")
+        Parametros(b, {"KJ_CadenaConexion", "server=localhost;database=KJ"}, {"KJ_Resource_PT", "12"})
+        Return kj
+    End Function
+
+    ' The timer's task KJ_PT: the line's weighing of a known product becomes an element of its
+    ' article and is marked taken in the host; one of an unknown product is told and left there.
+    <Fact>
+    Public Sub KjPesadas_ImportaLasDelArticuloYDejaLasDesconocidas()
+        Using b As New Base027
+            Dim kj = DatosKj(b)
+            Dim info As New ListBox, n As Integer
+            Assert.True(StrTrazabilidad.StrT.Datos.Almacen.KJ.ImportarPesadas("PT", info, n))
+            Assert.Equal(1, n)
+            ' 9.75 kg, lot by production date (year and Julian day: 14/12/2026 is 26348).
+            Assert.Equal("9.75|26348", b.Valor("SELECT CAST(PESO_BRUTO AS varchar(20)) + '|' + Lote FROM ELEM_RECEPCION WHERE COD_ARTICULO='KJ1'"))
+            Assert.Equal("I", kj.DimeValorCampo("SELECT SortGroup FROM t_Host_ExportProductionStatistics WHERE ID=1").ToString)
+            Assert.Equal("", kj.DimeValorCampo("SELECT COALESCE(SortGroup,'') FROM t_Host_ExportProductionStatistics WHERE ID=2").ToString)
+            Assert.Contains(info.Items.Cast(Of String), Function(l) l.Contains("ARTICULO INCORRECTO: PRODUCT ID=999"))
+            kj.Conexion.Close()
+        End Using
+    End Sub
+
 End Class
