@@ -224,4 +224,40 @@ Public Class ExternosTests
         End Using
     End Sub
 
+    ' The timer's task MECALUX_CEP on the SGA's result files (CEP*.txt in MecaluxRutaCEP: the
+    ' element's 13-digit ID first, its result last, 0 = passed): the passed box stops being
+    ' provisional and its file goes to MecaluxRutaOk; the failed one (in store) goes to location MEC_ERR and its
+    ' file to MecaluxRutaKo.
+    <Fact>
+    Public Sub MecaluxCep_ElTemporizadorValidaLaCajaBuenaYApartaLaMala()
+        Using b As New Base027
+            Dim cep = Path.Combine(Carpeta, "CEP"), ok = Path.Combine(Carpeta, "OK"), ko = Path.Combine(Carpeta, "KO")
+            If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
+            For Each d In {cep, ok, ko}
+                Directory.CreateDirectory(d)
+            Next
+            Parametros(b, {"MecaluxRutaCEP", cep}, {"MecaluxRutaOk", ok}, {"MecaluxRutaKo", ko})
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('8400000000701','8400000000702')")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, PROVISIONAL, COD_UBICACION, Destino) VALUES ('8400000000701', 'ED1', 10, 1, 'EXP', 'Almacen')")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, PROVISIONAL, COD_UBICACION, Destino) VALUES ('8400000000702', 'ED1', 11, 1, 'EXP', 'Almacen')")
+            File.WriteAllText(Path.Combine(cep, "CEP0701.txt"), "8400000000701 SERE51000320100000003" & "0" & vbCr & vbLf)
+            File.WriteAllText(Path.Combine(cep, "CEP0702.txt"), "8400000000702 SERE51000320100000003" & "5" & vbCr & vbLf)
+            b.Sql("DELETE FROM TbTemporizadorTareas")
+            b.Sql("INSERT INTO TbTemporizadorTareas (tarea,DESCRIPCION,Ciclos) VALUES ('MECALUX_CEP','Resultados Mecalux',1)")
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(f, "TemporizadorToolStripMenuItem"))
+            Dim tm = Base027.Abierto("FTemporizador")
+            DirectCast(Base027.Ctl(tm, "RaIniciar"), RadioButton).Checked = True
+            Base027.Llamar(tm, "Timer1_Tick", Nothing, EventArgs.Empty)
+            DirectCast(Base027.Ctl(tm, "RaDetener"), RadioButton).Checked = True
+            tm.Close()
+            b.Sql("DELETE FROM TbTemporizadorTareas")
+            Assert.Equal("0|EXP", b.Valor("SELECT CAST(PROVISIONAL AS varchar(5)) + '|' + COD_UBICACION FROM ELEM_RECEPCION WHERE ID='8400000000701'"))
+            Assert.Equal("1|MEC_ERR", b.Valor("SELECT CAST(PROVISIONAL AS varchar(5)) + '|' + COD_UBICACION FROM ELEM_RECEPCION WHERE ID='8400000000702'"))
+            Assert.True(File.Exists(Path.Combine(ok, "CEP0701.txt")))
+            Assert.True(File.Exists(Path.Combine(ko, "CEP0702.txt")))
+            Assert.Empty(Directory.GetFiles(cep))
+        End Using
+    End Sub
+
 End Class

@@ -2585,7 +2585,12 @@ CREATE TABLE TB_ALMACEN_MOV (
     Origen varchar(50),
     Destino varchar(50),
     Puesto varchar(3),
-    CodPedidoDepo varchar(20)
+    CodPedidoDepo varchar(20),
+    Usuario varchar(20),
+    CodArticulo varchar(20),
+    Uds decimal(18,4),
+    PesoNeto decimal(18,4),
+    Tara decimal(18,4)
 );
 
 CREATE TABLE TB_ALM_MOV (
