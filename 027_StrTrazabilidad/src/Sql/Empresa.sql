@@ -1,6 +1,6 @@
 -- Empresa.sql: tables of a company database (the one that T_Empresas.Conexion opens).
 -- Columns and types follow what the code reads and writes. The tables that SL.__Estructura
--- declares for a company (MV_*, DocOfe*, DocControlTte, ZI_*, ZS_*, FORM_*, UT_Sql*, WF_*,
+-- declares for a company (MV_*, DocOfe*, ZI_*, ZS_*, FORM_*, UT_Sql*, WF_*,
 -- CFG_Deposito ...) are created by the program's own structure check and are not repeated here.
 -- Plain T-SQL; one statement per ';' at a line end.
 
@@ -5805,6 +5805,22 @@ CREATE TABLE DocOfeCLin (
 CREATE TABLE DocOfeCRes (
     Id int NOT NULL, Linea int NOT NULL, CodIva varchar(20), TipoIva float, TipoRe float,
     PRIMARY KEY (Id, Linea)
+);
+
+-- Transport control sheets (StrT.Doc.AlbV.ControlTte: FAlbVLista's "Generar documento de control
+-- de transporte", FAlbVHojaControlTte/Lista): the columns that ControlTte.CargarEstructura declares.
+CREATE TABLE DocControlTte (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TipoDoc varchar(4), SubTipo varchar(1), EsCompra bit, Fecha datetime, Referencia varchar(30), Estado varchar(1),
+    UsuarioCreacion varchar(10), FechaCreacion datetime, EquipoCreacion varchar(30), FechaModificacion datetime,
+    EquipoModificacion varchar(30), UsuarioImpresion varchar(10), FechaImpresion datetime, NumImpresiones int,
+    UsuarioConformacion varchar(10), FechaConformacion datetime,
+    RepartoPropio bit, Repartidor varchar(10), Ruta varchar(10), Vehiculo varchar(15),
+    RepartoExterno bit, Transportista varchar(18), ImpTransporte float, DocTransporte int, Matricula varchar(15),
+    Conductor varchar(50), DniConductor varchar(15),
+    NumeroLineas int, KgNetoDoc float, KgBrutoDoc float, KgBrutoBascula float, Unidades float, Bultos float,
+    Palets float, Cajas float, BandejasG float, BandejasP float, Contenedores float, Carros float, Perchas float,
+    ObsExternas text, ObsInternas text, ObsTransporte text
 );
 
 CREATE TABLE D_Tipos_Operacion (

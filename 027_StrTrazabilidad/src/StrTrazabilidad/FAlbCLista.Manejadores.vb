@@ -54,6 +54,11 @@ Partial Friend Class FAlbCLista
         If AnularPedidoCompra(cod) Then RellenaLV()
     End Sub
 
+    Private Sub ReorganizarMenuItem_Click(sender As Object, e As EventArgs) Handles ReorganizarMenuItem.Click
+        Dim cod As String = CodPedidoActual()
+        If cod <> "" AndAlso Doc.AlbC.PantallaReorganizar(cod) Then RellenaLV()
+    End Sub
+
     Private Sub BorrarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BorrarToolStripMenuItem.Click
         Dim cod As String = CodPedidoActual()
         If cod = "" Then Exit Sub
