@@ -43,7 +43,7 @@ Partial Friend Class FAlbCLista
         If cod <> "" Then Doc.AlbC.ImprimeAlbaran(cod)
     End Sub
 
-    Private Sub ImprimirListaElementosMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirListaElementosMenuItem.Click
+    Private Sub ImprimirListaElementosMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirListaElementosMenuItem.Click, TSB_ListaPesadas.Click
         Dim cod As String = CodPedidoActual()
         If cod <> "" Then Doc.AlbC.ImprimeListaPesadas(cod)
     End Sub

@@ -411,7 +411,7 @@ Partial Public Class FAlbVLista
             End Try
       End Sub
 
-      Private Sub MostrarFichaClienteMenuItem_Click(sender As Object, e As EventArgs) Handles MostrarFichaClienteMenuItem.Click
+      Private Sub MostrarFichaClienteMenuItem_Click(sender As Object, e As EventArgs) Handles MostrarFichaClienteMenuItem.Click, ActualMostrarClienteMenuItem.Click
             Try
                   Dim cod_pedido As String = DimeCodPedidoActual(True)
                   If cod_pedido <> "" Then

@@ -147,7 +147,8 @@ Namespace SL
 
         ''' <summary>
         ''' Copies rows within the database (INSERT ... SELECT) with some columns replaced
-        ''' ("CAMPO&lt;TAB&gt;SQL literal" pairs); campoIdentidad and identity columns are left out.
+        ''' ("CAMPO&lt;TAB&gt;value" pairs, each written as its column's literal, NULL as null);
+        ''' campoIdentidad and identity columns are left out.
         ''' Returns the rows copied.
         ''' </summary>
         Public Function ClonarRegistros(tablaOrigen As String, tablaDestino As String, condicion As String, sustituciones As String, Optional campoIdentidad As String = "") As Integer
@@ -163,7 +164,7 @@ Namespace SL
                 If fuera.Contains(c, StringComparer.OrdinalIgnoreCase) Then Continue For
                 Dim s = subs.FirstOrDefault(Function(x) String.Equals(x(0).Trim, c, StringComparison.OrdinalIgnoreCase))
                 If s IsNot Nothing Then
-                    cols.Add(c) : vals.Add(s(1))
+                    cols.Add(c) : vals.Add(If(s(1).Trim.ToUpper = "NULL", "NULL", Info.FormateaValor(tablaDestino, c, s(1))))
                 ElseIf origen.AsEnumerable.Any(Function(o) String.Equals(o(0).ToString, c, StringComparison.OrdinalIgnoreCase)) Then
                     cols.Add(c) : vals.Add(c)
                 End If
