@@ -15,9 +15,14 @@ Namespace StrTrazabilidad
                                     ",PesoBruto=" & q.A_Numero(TPesoBruto.Text.A_Double) &
                                     ",PrecioCompra=" & q.A_Numero(TPrecio.Text.A_Double) &
                                     ",ImporteCompra=" & q.A_Numero(TImporte.Text.A_Double) &
+                                    ",Tara1=" & q.A_Numero(CoTara1.Text.A_Double) & ",Tara2=" & q.A_Numero(CoTara2.Text.A_Double) &
+                                    ",Bruto1=" & q.A_Numero(TBruto1.Text.A_Double) & ",Bruto2=" & q.A_Numero(TBruto2.Text.A_Double) &
                                     ",FechaClasificacion=" & q.A_Fecha(Now) &
                                     " WHERE Id=" & LId.Text.A_Integer & " AND Linea=" & LLinea.Text.A_Integer
-                If _Sesion.Db.EjecutarSql(Sql, False) > 0 Then ColocaSiguiente()
+                If _Sesion.Db.EjecutarSql(Sql, False) <= 0 Then Return
+                _UltimoId = LId.Text : _UltimoOrden = LOrden.Text.A_Integer
+                SacarEtiqueta(LId.Text.A_Integer, LLinea.Text.A_Integer)
+                ColocaSiguiente()
             Catch ex As Exception
                 MostrarError(ex, "")
             End Try

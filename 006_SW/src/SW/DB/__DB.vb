@@ -236,7 +236,7 @@ Namespace SW
             Dim literal As String = Info.FormateaValor(tabla, campo, valor, True, True)
             Dim n As Integer = 0
             For Each r As DataRow In seleccion.Rows
-                n += EjecutarSql("UPDATE " & tabla & " SET " & campo & "=" & literal & " WHERE " & campoId & "=" & SQL.FormateaValor(r(campoId)))
+                n += EjecutarSql("UPDATE " & tabla & " SET " & campo & "=" & literal & " WHERE " & String.Join(" AND ", campoId.Split(","c).Select(Function(c) c.Trim & "=" & SQL.FormateaValor(r(c.Trim)))))
                 If label IsNot Nothing Then label.Text = n & " / " & seleccion.Rows.Count : label.Refresh()
             Next
             Return n
