@@ -69,10 +69,6 @@ Partial Friend Class FAlbCLista
         If cod <> "" AndAlso Doc.AlbC.ClonarVarios(cod) Then RellenaLV()
     End Sub
 
-    Private Sub ReorganizarMenuItem_Click(sender As Object, e As EventArgs) Handles ReorganizarMenuItem.Click
-        Doc.AlbC.PantallaReorganizar(CodPedidoActual())
-    End Sub
-
     Private Sub MostrarFichaProveedorMenuItem_Click(sender As Object, e As EventArgs) Handles MostrarFichaProveedorMenuItem.Click
         Dim cod As String = CodPedidoActual()
         If cod = "" Then Exit Sub
