@@ -34,9 +34,9 @@ Partial Public Class __Core
                     End If
                     ' Stored as "user-reason", cut to 50 characters; EstaBloqueado shows the user
                     ' part before the "-". Example: user ADM, reason Impago gives ADM-Impago. The
-                    ' caller's Motivo receives this quoted value.
-                    Motivo = _DB.SQL.PonComillas(AjustaLongitud(_core.Identificacion.Usuario.Codigo & "-" & Motivo, 50, False))
-                    If Actualizar(CodTercero, {"FECHA_BLOQUEO", "MOTIVO_BLOQUEO"}, New Object() {_DB.SQL.A_Fecha(Now, True), Motivo}, Nothing, "", False, False, True) = True Then
+                    ' caller's Motivo receives this value; Actualizar takes the values as they are.
+                    Motivo = AjustaLongitud(_core.Identificacion.Usuario.Codigo & "-" & Motivo, 50, False)
+                    If Actualizar(CodTercero, {"FECHA_BLOQUEO", "MOTIVO_BLOQUEO"}, New Object() {Now, Motivo}, Nothing, "", False, False, True) = True Then
                         MsgBox(CodTercero & " bloqueado")
                         Return True
                     Else

@@ -39,6 +39,11 @@ Namespace StrTrazabilidad
             Return Cartera("", True, "Cartera")
         End Function
 
+        ''' <summary>The pending effects of one third party (its A3 code is ours) that also meet the condition.</summary>
+        Public Shared Function PantallaCarteraTercero(codTercero As String, condicion As String, titulo As String) As Boolean
+            Return Cartera("C.CODTERCERO=" & _Sesion.Db.SQL.PonComillas(codTercero) & If(condicion = "", "", " AND " & condicion), True, titulo & " " & codTercero)
+        End Function
+
         ''' <summary>The effects to collect (False) or to pay (True).</summary>
         Public Shared Function PantallaListaEfectos(esCompra As Boolean) As Boolean
             Return Cartera("C.COBPAG=" & If(esCompra, "'P'", "'C'"), False, If(esCompra, "Efectos de compra", "Efectos de venta"))

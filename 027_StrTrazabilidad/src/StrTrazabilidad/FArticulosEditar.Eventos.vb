@@ -45,6 +45,17 @@ Namespace StrTrazabilidad
             _ST.Core.Empresa.Articulos.WinPantallaSeleccionar(CType(sender, Control), "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
         End Sub
 
+        ' "Stock almacén KJ": the stock list of the KJ warehouse.
+        Private Sub BKJStock_Click(sender As Object, e As EventArgs) Handles BKJStock.Click
+            StrT.Datos.Almacen.KJ.PantallaListadoStock(Nothing)
+        End Sub
+
+        ' The export date to Mecalux is kept locked; a double click on its caption unlocks it to be corrected.
+        Private Sub LFechaMecalux_DoubleClick(sender As Object, e As EventArgs) Handles LFechaMecalux.DoubleClick
+            TFechaMecalux.Enabled = True
+            TFechaMecalux.Focus()
+        End Sub
+
     End Class
 
 End Namespace

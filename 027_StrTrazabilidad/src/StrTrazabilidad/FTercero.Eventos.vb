@@ -8,6 +8,19 @@ Namespace StrTrazabilidad
             If e.KeyCode = Keys.F12 Then _ST.Core.Empresa.Siglas.WinPantallaSeleccionar(CType(sender, TextBox), "{Codigo},{Nombre}")
         End Sub
 
+        ' The "..." of the a3ERP effects open the third party's effects in the A3 portfolio.
+        Private Sub BNexusEnCartera_Click(sender As Object, e As EventArgs) Handles BNexusEnCartera.Click
+            ClNexus.PantallaCarteraTercero(_CodTercero, "", "Efectos en cartera")
+        End Sub
+
+        Private Sub BNexusPteCobro_Click(sender As Object, e As EventArgs) Handles BNexusPteCobro.Click
+            ClNexus.PantallaCarteraTercero(_CodTercero, "C.COBPAG='C'", "Pendiente cobro")
+        End Sub
+
+        Private Sub BNexusPteRecibir_Click(sender As Object, e As EventArgs) Handles BNexusPteRecibir.Click
+            ClNexus.PantallaCarteraTercero(_CodTercero, "C.COBPAG='C' AND C.RECIBIR='T'", "Pendiente recibir")
+        End Sub
+
     End Class
 
 End Namespace

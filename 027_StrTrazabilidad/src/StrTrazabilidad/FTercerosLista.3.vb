@@ -409,7 +409,7 @@ Partial Friend Class FTercerosLista
 			SW.Util.MostrarError(ex, "")
 		End Try
 	End Sub
-	Private Sub ActualCreditoMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActualCreditoMenu.Click
+	Private Sub ActualCreditoMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActualCreditoMenu.Click, Fly_VLCredito.Click
 		Try
 			Dim mSql As String
 			Dim mF As SW.FGrDatos

@@ -32,6 +32,41 @@ Namespace StrTrazabilidad
             EditarCentroActual()
         End Sub
 
+        ' The flyout's labels of the third party and its centre open the card they show.
+        Private Sub Fly_Tercero_Click(sender As Object, e As EventArgs) Handles Fly_LCodTercero.Click, Fly_LNombreTercero.Click, Fly_LTipoTercero.Click
+            EditarTerceroActual()
+        End Sub
+
+        Private Sub Fly_Centro_Click(sender As Object, e As EventArgs) Handles Fly_LCodCentro.Click, Fly_LNombreCentro.Click
+            EditarCentroActual()
+        End Sub
+
+        ' VENTAS and COMPRAS of the tool bar drop the third party's Ventas and Compras menus under them.
+        Private Sub TSL_Ventas_Click(sender As Object, e As EventArgs) Handles TSL_Ventas.Click
+            VentasMenuItem.DropDown.Show(ToolStrip1, New Point(TSL_Ventas.Bounds.Left, TSL_Ventas.Bounds.Bottom))
+        End Sub
+
+        Private Sub TSL_Compras_Click(sender As Object, e As EventArgs) Handles TSL_Compras.Click
+            ComprasMenuItem.DropDown.Show(ToolStrip1, New Point(TSL_Compras.Bounds.Left, TSL_Compras.Bounds.Bottom))
+        End Sub
+
+        ' The block button's caption follows the third party in focus (its Click blocks or unblocks by it).
+        Private Sub TSBBloquear_MouseEnter(sender As Object, e As EventArgs) Handles TSBBloquear.MouseEnter
+            Dim Cod As String = TerceroActual("", "", "")
+            If Cod <> "" Then TSBBloquear.Text = If(_ST.Core.Empresa.Terceros.EstaBloqueado(Cod, False, True), "Desbloquear", "Bloquear")
+        End Sub
+
+        ''' <summary>The accounts of the third party's customer type (COD_TIPO_DEFECTO) and supplier type (COD_TIPO_P).</summary>
+        Private Sub InformacionCuentasContables_Click(sender As Object, e As EventArgs) Handles InformaciónCuentasContablesToolStripMenuItem.Click
+            If TerceroActual("", "", "") = "" Then Exit Sub
+            Dim TipoC As String = DatoTerceroActual("COD_TIPO_DEFECTO"), TipoP As String = DatoTerceroActual("COD_TIPO_P")
+            Dim c(10) As String, p(7) As String
+            _ST.Core.Empresa.TiposTercero.DimeCuentasCliente(TipoC, c(0), c(1), c(2), c(3), c(4), c(5), c(6), c(7), c(8), c(9), c(10))
+            _ST.Core.Empresa.TiposTercero.DimeCuentasProveedor(TipoP, p(0), p(1), p(2), p(3), p(4), p(5), p(6), p(7))
+            MsgBox("Tipo cliente " & TipoC & ": cliente " & c(0) & ", ventas " & c(1) & ", abonos " & c(2) & vbCrLf &
+                   "Tipo proveedor " & TipoP & ": proveedor " & p(0) & ", compras " & p(1) & ", abonos " & p(2), MsgBoxStyle.Information, "Cuentas contables")
+        End Sub
+
         Private Sub Vinculos_Refrescar(sender As Object, e As EventArgs) Handles GridView2.SelectionChanged, SplitCTercerosVinculos.SplitGroupPanelCollapsed
             Try
                 If Not SplitCTercerosVinculos.Collapsed Then _ST.Core.Empresa.Docs.RefrescarVinculos(SplitCTercerosVinculos, _StrGridTerceros, _ST.Core.Empresa.Terceros)
@@ -83,7 +118,7 @@ Namespace StrTrazabilidad
             F.ShowDialog()
         End Sub
 
-        Private Sub VentasListaDePedidosMenuItem_Click(sender As Object, e As EventArgs) Handles VentasListaDePedidosMenuItem.Click
+        Private Sub VentasListaDePedidosMenuItem_Click(sender As Object, e As EventArgs) Handles VentasListaDePedidosMenuItem.Click, Fly_VLCodPedido.Click, Fly_VLFechaPedido.Click, Fly_VLPedidoBaseEur.Click
             StrT.Doc.PedV.PantallaLista(MdiParent, TerceroActual("", "", ""))
         End Sub
 
@@ -91,7 +126,7 @@ Namespace StrTrazabilidad
             StrT.Doc.AlbV.MostrarLista(True, MdiParent, "", TerceroActual("", "", ""))
         End Sub
 
-        Private Sub VentasListaDeFacturasMenuItem_Click(sender As Object, e As EventArgs) Handles VentasListaDeFacturasMenuItem.Click
+        Private Sub VentasListaDeFacturasMenuItem_Click(sender As Object, e As EventArgs) Handles VentasListaDeFacturasMenuItem.Click, Fly_VLVentasEjeActual.Click, Fly_VLVentasEjeAnterior.Click, Fly_VLVentasMesActual.Click, Fly_VLVentasMesAnterior.Click
             StrT.Doc.Fra.PantallaLista(False, MdiParent, False, "", TerceroActual("", "", ""))
         End Sub
 

@@ -36,6 +36,12 @@ Namespace StrTrazabilidad
             SendKeys.Send("{TAB}")
         End Sub
 
+        ' "Clasificador - Asignar destino": the lanes of the classifier PLC (IpModbusClasificador), to choose one.
+        Private Sub BDesClasificador_Click(sender As Object, e As EventArgs) Handles BDesClasificador.Click
+            Dim c As New StrT.Utilidades.__ClasificadorModBus()
+            If c.Iniciar() Then c.AsignarVia(0) Else MsgBox("No hay clasificador definido (IpModbusClasificador)")
+        End Sub
+
     End Class
 
 End Namespace

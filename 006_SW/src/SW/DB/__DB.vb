@@ -23,6 +23,7 @@ Namespace SW
         ''' <summary>Items of a ComboBox, or of an editor that keeps them in Properties.Items.</summary>
         Private Shared Function Items(combo As Object) As IList
             If TypeOf combo Is ComboBox Then Return CType(combo, ComboBox).Items
+            If TypeOf combo Is ToolStripComboBox Then Return CType(combo, ToolStripComboBox).Items
             Return CType(combo.Properties.Items, IList)
         End Function
 
