@@ -35,33 +35,31 @@ Partial Friend Class FAlbCLista
         If _ST.Core.Empresa.Docs.AlbC.EstaCerrado(cod, Date.MinValue, False) Then Doc.AlbC.ImprimeAlbaran(cod) Else Doc.AlbC.ImprimePedido(cod)
     End Sub
 
-    ' Each selected document printed with the same printer options, chosen once.
-    Private Sub ImprimirSeleccion(imprimir As Func(Of String, DrameZa.ControlImpresion.ConfiguracionImpresion, Boolean))
+    ' Each selected document sent to print with the same printer options, chosen once.
+    Private Sub ImprimirSeleccion(imprimir As Action(Of String, DrameZa.ControlImpresion.ConfiguracionImpresion))
         Dim rows() As String = Datos.Grid.Seleccion(_StrGrid)
         If rows Is Nothing OrElse rows.Length = 0 Then MsgBox("No hay selección") : Exit Sub
         Dim conf As New DrameZa.ControlImpresion.ConfiguracionImpresion
         If Not DrameZa.ControlImpresion.FijarOpcionesImpresion(conf) Then Exit Sub
-        Dim n As Integer
         For Each cod As String In rows
-            If cod <> "" AndAlso imprimir(cod, conf) Then n += 1
+            If cod <> "" Then imprimir(cod, conf)
         Next
-        DarMensaje(n & " impresos")
     End Sub
 
     Private Sub SelImprimirPedidoMenu_Click(sender As Object, e As EventArgs) Handles SelImprimirPedidoMenu.Click
-        ImprimirSeleccion(Function(c, conf) Doc.AlbC.ImprimePedido(c, conf, True))
+        ImprimirSeleccion(Sub(c, conf) Doc.AlbC.ImprimePedido(c, conf, True))
     End Sub
 
     Private Sub SelImprimirOrdenCompraMenu_Click(sender As Object, e As EventArgs) Handles SelImprimirOrdenCompraMenu.Click
-        ImprimirSeleccion(Function(c, conf) Doc.AlbC.ImprimeOrdenCompra(c, conf, True))
+        ImprimirSeleccion(Sub(c, conf) Doc.AlbC.ImprimeOrdenCompra(c, conf, True))
     End Sub
 
     Private Sub SelImprimirAlbCMenu_Click(sender As Object, e As EventArgs) Handles SelImprimirAlbCMenu.Click
-        ImprimirSeleccion(Function(c, conf) Doc.AlbC.ImprimeAlbaran(c, conf, True))
+        ImprimirSeleccion(Sub(c, conf) Doc.AlbC.ImprimeAlbaran(c, conf, True))
     End Sub
 
     Private Sub SelImprimirListaElementosMenu_Click(sender As Object, e As EventArgs) Handles SelImprimirListaElementosMenu.Click
-        ImprimirSeleccion(Function(c, conf) Doc.AlbC.ImprimeListaPesadas(c, conf, True))
+        ImprimirSeleccion(Sub(c, conf) Doc.AlbC.ImprimeListaPesadas(c, conf, True))
     End Sub
 
     Private Sub ClonarPedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClonarPedidoToolStripMenuItem.Click

@@ -4,6 +4,11 @@ Partial Public Class FAlbVLista
     ' Menu items of the sales list that open what their names say, through the screens, lists and
     ' functions the program already has (the neighbouring items show which).
 
+    ' The currency the lists' amounts are read in (the BASE_EUR / BASE_PTS columns), as chosen.
+    Private Sub RaDivisa_CheckedChanged(sender As Object, e As EventArgs) Handles RaEur.CheckedChanged, RaPts.CheckedChanged
+        If DirectCast(sender, RadioButton).Checked Then sDiv = If(sender Is RaPts, "_PTS", "_EUR")
+    End Sub
+
     Private Sub NuevoTraspasoMenuItem_Click(sender As Object, e As EventArgs) Handles NuevoTraspasoMenuItem.Click
         StrT.Doc.AlbV.PantallaNuevo(MdiParent, "", "", _ST.Core.Empresa.Terceros.TipoTerceroTraspasos())
     End Sub
