@@ -2295,6 +2295,17 @@ CREATE TABLE TB_ALBC_CAB (
     FechaSincroRoss datetime,
     FechaSincroSGI datetime,
     REF_SGI varchar(50),
+    CL_TEMP_CAMION decimal(18,4),
+    CL_CONFORMACION varchar(50),
+    CL_COLOR varchar(50),
+    CL_HOMOGENEIDAD varchar(50),
+    CL_GRASA varchar(50),
+    CL_ASPECTO varchar(50),
+    CL_TEXTURA varchar(50),
+    CL_ETIQUETADO varchar(50),
+    CL_EMBALAJE varchar(50),
+    CL_INTEGRIDAD varchar(50),
+    CL_CADUCIDAD varchar(50),
     PRIMARY KEY (COD_PEDIDO)
 );
 
