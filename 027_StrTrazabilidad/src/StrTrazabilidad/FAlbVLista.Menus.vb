@@ -18,6 +18,12 @@ Partial Public Class FAlbVLista
         If cod <> "" Then StrT.Doc.AlbV.MostrarTablaObservaciones(cod)
     End Sub
 
+    ' The deposit weighings screen for the current order, as DEPO:ELEMENTOS:<order> opens it.
+    Private Sub AsignarPasadasDepoMenuItem_Click(sender As Object, e As EventArgs) Handles AsignarPasadasDepoMenuItem.Click
+        Dim cod As String = DimeCodPedidoActual(True)
+        If cod <> "" Then StrT.Doc.Depo.PantallaElementos(Nothing, "", cod, "", "")
+    End Sub
+
     Private Sub ImporteIvaOrdCodigoMenuItem_Click(sender As Object, e As EventArgs) Handles ImporteIvaOrdCodigoMenuItem.Click
         ListaPorClientes(0)
     End Sub
