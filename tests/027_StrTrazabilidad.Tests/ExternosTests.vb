@@ -260,4 +260,63 @@ Public Class ExternosTests
         End Using
     End Sub
 
+    ' The salesmen's database behind WS_STR (stubs/WsStr/str.sql): salesman V1 of EMP1 and his order
+    ' PK1 for customer CE1 with two lines; the service's stand-in answers on the program's address.
+    Private Shared Function DatosPocket(b As Base027, password As String) As Process
+        Dim stubs = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "WsStr"))
+        Base027.Crear(stubs, "str", "str.sql")
+        Dim str As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=localhost;database=str", "str")
+        str.EjecutarSql("INSERT INTO PocketTUsuarios (Empresa, Usuario, Password) VALUES ('EMP1', 'V1', 'clave')", False)
+        str.EjecutarSql("INSERT INTO PocketTPedidos (EMPRESA, CODIGO, TIPO_CLIENTE, CLIENTE, CENTRO, OBSERVACION) VALUES ('EMP1', 'PK1', 'CLE', 'CE1', '', 'Visita')", False)
+        str.EjecutarSql("INSERT INTO PocketTPedidosLin (EMPRESA, CODIGO, LINEA, UDS, KGS, COD_ART, PRECIO, FIJAR_PRECIO) VALUES ('EMP1', 'PK1', 1, 2, 12.5, 'ED1', 7.5, 1)", False)
+        str.EjecutarSql("INSERT INTO PocketTPedidosLin (EMPRESA, CODIGO, LINEA, UDS, KGS, COD_ART, PRECIO, FIJAR_PRECIO) VALUES ('EMP1', 'PK1', 2, 3, 0, 'ED002', 4.2, 1)", False)
+        str.Conexion.Close()
+        DatosEdi(b)
+        b.Sql("UPDATE TB_TERCEROS SET RegIva='N' WHERE COD_TERCERO='CE1'")
+        Parametros(b, {"PocketEmpresa", "EMP1"}, {"PocketUsuario", "V1"}, {"PocketPassword", password})
+        Return Base027.StandIn("WsStr", "8091 """ & SqlServerStandIn.StandInConnection.DataFolder() & """")
+    End Function
+
+    Private Shared Function PedidoPocket(b As Base027) As String
+        Dim docs = b.ST.Core.Empresa.Docs
+        Return b.Valor("SELECT COUNT(*) FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CE1')")
+    End Function
+
+    ' The timer's task POCKET: the salesman's order is downloaded through the web service into a
+    ' sales order with its lines, and marked sent on the server.
+    <Fact>
+    Public Sub Pocket_DescargaElPedidoDelVendedor()
+        Using b As New Base027
+            Dim ws = DatosPocket(b, "clave")
+            Try
+                Dim ok, ko As Integer
+                Dim f As New LorvaRa.FPocketPc
+                f.DescargarPedidos(ok, ko)
+                Assert.True(ok = 1, String.Join(" / ", DirectCast(Base027.Ctl(f, "ListInfoPedidos"), ListBox).Items.Cast(Of String)) & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal("2", PedidoPocket(b))
+                Dim str As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=localhost;database=str", "str")
+                Assert.True(str.Conectar)
+                Assert.NotEqual("", str.DimeValorCampo("SELECT FECHA_ENVIO FROM PocketTPedidos WHERE CODIGO='PK1'").ToString)
+                str.Conexion.Close()
+            Finally
+                Base027.Parar(ws)
+            End Try
+        End Using
+    End Sub
+
+    ' A wrong password for the salesman: nothing is downloaded.
+    <Fact>
+    Public Sub Pocket_ClaveIncorrecta_NoDescarga()
+        Using b As New Base027
+            Dim ws = DatosPocket(b, "otra")
+            Try
+                Dim ok, ko As Integer
+                Assert.False(New LorvaRa.FPocketPc().DescargarPedidos(ok, ko))
+                Assert.Equal("0", PedidoPocket(b))
+            Finally
+                Base027.Parar(ws)
+            End Try
+        End Using
+    End Sub
+
 End Class
