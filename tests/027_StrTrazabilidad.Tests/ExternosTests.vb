@@ -272,7 +272,6 @@ Public Class ExternosTests
         str.EjecutarSql("INSERT INTO PocketTPedidosLin (EMPRESA, CODIGO, LINEA, UDS, KGS, COD_ART, PRECIO, FIJAR_PRECIO) VALUES ('EMP1', 'PK1', 2, 3, 0, 'ED002', 4.2, 1)", False)
         str.Conexion.Close()
         DatosEdi(b)
-        b.Sql("UPDATE TB_TERCEROS SET RegIva='N' WHERE COD_TERCERO='CE1'")
         Parametros(b, {"PocketEmpresa", "EMP1"}, {"PocketUsuario", "V1"}, {"PocketPassword", password})
         Return Base027.StandIn("WsStr", "8091 """ & SqlServerStandIn.StandInConnection.DataFolder() & """")
     End Function
