@@ -5,12 +5,12 @@ Imports Xunit
 ' and the romaneo that the first commit joined to nothing.
 Public Class VacunoMenusTests
 
-    ' A lot in slaughter (state E) of farmer G35 with its animals slaughtered today, in order.
-    Private Shared Function PartidaEnMatanza(b As Base027, ParamArray crotales() As String) As String
+    ' A lot of farmer G35 in the given state (E: in slaughter) with its animals slaughtered today, in order.
+    Private Shared Function PartidaEnMatanza(b As Base027, estado As String, ParamArray crotales() As String) As String
         b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='G35'")
         b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE) VALUES ('G35', 'Ganadero 35')")
         b.Sql("UPDATE MV_PartidasLin SET FechaClasificacion='2000-01-01' WHERE FechaClasificacion IS NULL")
-        b.Sql("INSERT INTO MV_Partidas (Empresa, Delegacion, Fecha, CodTercero, Estado) VALUES ('EMP1', '01', '" & Today.ToString("yyyy-MM-dd") & "', 'G35', 'E')")
+        b.Sql("INSERT INTO MV_Partidas (Empresa, Delegacion, Fecha, CodTercero, Estado) VALUES ('EMP1', '01', '" & Today.ToString("yyyy-MM-dd") & "', 'G35', '" & estado & "')")
         Dim id = b.Valor("SELECT MAX(Id) FROM MV_Partidas WHERE CodTercero='G35'")
         Dim orden = CInt("0" & b.Valor("SELECT MAX(OrdenMatanza) FROM MV_PartidasLin"))
         For i = 0 To crotales.Length - 1
@@ -28,7 +28,7 @@ Public Class VacunoMenusTests
             Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "matv-etiquetas-" & Guid.NewGuid.ToString("N"))
             Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
             Try
-                Dim id = PartidaEnMatanza(b, "ES350000001", "ES350000002")
+                Dim id = PartidaEnMatanza(b, "E", "ES350000001", "ES350000002")
                 b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='MV1'")
                 b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, CH_PRINCIPAL, Contenido) VALUES ('MV1', 'Canal', 1, '^XA^FD{MatV:Crotal} {MatV:Clasificacion} {MatV:PesoBruto}^FS^XZ')")
                 Dim netos = "", segundo = ""
@@ -65,13 +65,20 @@ Public Class VacunoMenusTests
         End Using
     End Sub
 
-    ' The animal's card: the sex's name and the age follow what is typed; an incidence listed and
-    ' deleted; the carcass intervened and released with the user.
+    ' The animal's card: the sex's name and the age follow what is typed; an incidence of the
+    ' definitions added, listed and deleted; the carcass intervened and released with the user.
     <Fact>
     Public Sub LineaDePartida_NombresEdadIncidenciasEIntervencion()
         Using b As New Base027
-            Dim id = PartidaEnMatanza(b, "ES350000011")
-            b.Sql("INSERT INTO MV_Incidencias (Id, Linea, Incidencia, Descripcion, NetoDecomisado) VALUES (" & id & ", 1, 'HIG', 'Hígado', 4)")
+            Dim id = PartidaEnMatanza(b, "P", "ES350000011")
+            b.Sql("DELETE FROM MV_IncidenciasEvdebex WHERE Incidencia='HIG'")
+            b.Sql("INSERT INTO MV_IncidenciasEvdebex (Incidencia, Descripcion) VALUES ('HIG', 'Hígado')")
+            b.Dialogos.Acciones("FMatVIncidencias") = Sub(i)
+                                                          DirectCast(Base027.Ctl(i, "TIncidencia"), Control).Text = "HIG"
+                                                          Base027.Llamar(i, "TIncidencia_Leave", Nothing, EventArgs.Empty)
+                                                          DirectCast(Base027.Ctl(i, "TNetoDecomisado"), Control).Text = "4"
+                                                          Base027.Clic(Base027.Ctl(i, "TSB_Grabar"))
+                                                      End Sub
             Dim vistos As New List(Of String)
             b.Dialogos.Respuesta = DialogResult.Yes
             b.Dialogos.Acciones("FMatVPartidaLinea") =
@@ -83,8 +90,8 @@ Public Class VacunoMenusTests
                     Dim tp As Control = lv
                     Do Until TypeOf tp Is TabPage : tp = tp.Parent : Loop
                     DirectCast(tp.Parent, TabControl).SelectedTab = DirectCast(tp, TabPage)
-                    Base027.Clic(Base027.Ctl(l, "TSB_IncLista"))
-                    vistos.Add(lv.Items(0).Text)
+                    Base027.Clic(Base027.Ctl(l, "TSB_IncNuevo"))
+                    vistos.Add(lv.Items(0).Text & "|" & lv.Items(0).SubItems(1).Text)
                     lv.Items(0).Selected = True
                     Base027.Clic(Base027.Ctl(l, "TSB_IncBorrar"))
                     vistos.Add(b.Valor("SELECT COUNT(*) FROM MV_Incidencias WHERE Id=" & id))
@@ -96,7 +103,7 @@ Public Class VacunoMenusTests
                     l.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
-            Assert.Equal({"Hembra|14 meses", "HIG", "0", "1|Muestra|ADMIN", "0|ADMIN|1"}, vistos.ToArray)
+            Assert.Equal({"Hembra|14 meses", "HIG|Hígado", "0", "1|Muestra|ADMIN", "0|ADMIN|1"}, vistos.ToArray)
         End Using
     End Sub
 
@@ -105,7 +112,7 @@ Public Class VacunoMenusTests
     <Fact>
     Public Sub Romaneo_MarcarAptaYNoApta_SoloLasCanalesElegidas()
         Using b As New Base027
-            Dim id = PartidaEnMatanza(b, "ES350000021", "ES350000022")
+            Dim id = PartidaEnMatanza(b, "P", "ES350000021", "ES350000022")
             b.Dialogos.Respuesta = DialogResult.Yes
             b.Dialogos.Acciones("FMatVRomaneo") =
                 Sub(r)

@@ -1264,6 +1264,14 @@ CREATE TABLE MV_ClasifColor (
     PRIMARY KEY (Tipo, Codigo)
 );
 
+CREATE TABLE MV_IncidenciasEvdebex (
+    Incidencia varchar(15) NOT NULL,
+    Descripcion varchar(50),
+    Observacion text,
+    Proceso varchar(15),
+    PRIMARY KEY (Incidencia)
+);
+
 CREATE TABLE MV_Incidencias (
     Id int NOT NULL,
     Linea int NOT NULL,

@@ -8,14 +8,19 @@ Namespace StrTrazabilidad
     ' intervention, record editing and the carcass label.
     Partial Public Class FMatVClasificacion
 
-        ''' <summary>Each half's net is its gross less its tare; the total adds both.</summary>
-        Private Sub TBruto1_TextChanged(sender As Object, e As EventArgs) Handles TBruto1.TextChanged, TBruto2.TextChanged,
-            CoTara1.TextChanged, CoTara2.TextChanged, ChMediasCanales.CheckedChanged
+        ''' <summary>Each half's net is its gross less its tare; the total adds both. The halves show while Pesar MEDIAS CANALES is checked.</summary>
+        Private Sub TBruto1_TextChanged(sender As Object, e As EventArgs) Handles TBruto1.TextChanged, TBruto2.TextChanged, CoTara1.TextChanged, CoTara2.TextChanged, ChMediasCanales.CheckedChanged
+            GrMediasCanales.Visible = ChMediasCanales.Checked
             Dim n1 As Double = TBruto1.Text.A_Double - CoTara1.Text.A_Double
             Dim n2 As Double = If(ChMediasCanales.Checked, TBruto2.Text.A_Double - CoTara2.Text.A_Double, 0)
             LNeto1.Text = Format(n1, _ST.Core.FormatoPeso)
             LNeto2.Text = Format(n2, _ST.Core.FormatoPeso)
             LNetoT.Text = Format(n1 + n2, _ST.Core.FormatoPeso)
+        End Sub
+
+        ''' <summary>The halves' weights take the decimal key as the scale's weight boxes do.</summary>
+        Private Sub TBruto1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TBruto1.KeyPress, TBruto2.KeyPress, CoTara1.KeyPress, CoTara2.KeyPress
+            SW.Form.__Eventos.KeyPress_CorrigeComa(e)
         End Sub
 
         Private Sub TSB_IncLista_Click(sender As Object, e As EventArgs) Handles TSB_IncLista.Click
@@ -75,6 +80,11 @@ Namespace StrTrazabilidad
             EjecutarParam(_Sesion.Db, "UPDATE MV_PartidasLin SET Intervenida=1,FechaIntervencion=@p2,UsuarioIntervencion=@p3,MotivoIntervencion=@p4 WHERE Id=@p0 AND Linea=@p1",
                           LId.Text.A_Integer, LLinea.Text.A_Integer, Now, _ST.Usuario, TMotivoIntervencion.Text)
             TFechaIntervencion.Text = Format(Now, "G") : LUsuarioIntervencion.Text = _ST.Usuario
+        End Sub
+
+        ''' <summary>Etiquetas genéricas: the generic labels' run, as FMain's Ristra de etiquetas genéricas prints it.</summary>
+        Private Sub EtiqToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EtiqToolStripMenuItem.Click
+            _ST.Core.Empresa.Etiquetas.SacarRistraGenerica()
         End Sub
 
         Private Sub RepetirEtiquetasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RepetirEtiquetasToolStripMenuItem.Click

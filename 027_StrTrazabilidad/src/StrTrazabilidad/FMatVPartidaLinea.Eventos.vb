@@ -61,6 +61,10 @@ Namespace StrTrazabilidad
             LMeses.Text = If(IsDate(TFechaNacimiento.Text) AndAlso StrT.Doc.MatV.Edad(CDate(TFechaNacimiento.Text), Today, dias, meses), meses & " meses", "")
         End Sub
 
+        Private Sub CoClasifEdad_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoClasifEdad.SelectedIndexChanged
+            LClasifEdadNombre.Text = StrT.Doc.MatV.Clasificacion.Edad.DimeNombre("VACUNO", CInt(Val(CoClasifEdad.Text)))
+        End Sub
+
         Private Sub TSB_IncLista_Click(sender As Object, e As EventArgs) Handles TSB_IncLista.Click
             StrT.Doc.MatV.Incidencias.RellenaLvInc(LvInc, z_Partida, z_Linea)
         End Sub
