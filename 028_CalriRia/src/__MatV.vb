@@ -533,7 +533,7 @@ Partial Public Class __Core
                         ' The rate table is taken from the partida's supplier (CodTercero on the
                         ' header), not from the farmer in CodTerceroUltimaExpl. An empty value or
                         ' 0 means no table and no price.
-                        Dim prov As String = _core.Empresa.Terceros.ValorCampo(codTercero, "MV_IdTarifa", False)
+                        Dim prov As String = _core.Empresa.Terceros.ValorCampo(codTercero, "MV_IdTarifa", False).ToString
                         Dim IdTarifa As Integer = _DB.A_Integer(prov)
                         Dim codTerceroUltExp As String = dr("CodTerceroUltimaExpl").ToString
                         ' log must be passed when darInfo is True.

@@ -21,7 +21,8 @@ Public Class VacunoMenusTests
 
     ' The halves' nets follow their gross and tare; Grabar prints the carcass label chosen (defined
     ' in TB_ETIQUETAS) on workstation 001's TCP label printer, Repetir etiquetas prints it again;
-    ' the next animal is set aside from the line.
+    ' the next animal is set aside from the line. € on a supplier with no slaughter tariff leaves
+    ' the price unset.
     <Fact>
     Public Sub Clasificacion_NetosDeMedias_EtiquetaDeLaCanal_YApartar()
         Using b As New Base027
@@ -44,6 +45,7 @@ Public Class VacunoMenusTests
                         netos = String.Join("|", {"LNeto1", "LNeto2", "LNetoT"}.Select(Function(n) DirectCast(Base027.Ctl(f, n), Label).Text))
                         DirectCast(Base027.Ctl(f, "TPesoBruto"), TextBox).Text = "301"
                         DirectCast(Base027.Ctl(f, "TClasificacion"), TextBox).Text = "R3"
+                        Base027.Clic(Base027.Ctl(f, "BAplicarPrecio"))
                         Base027.Clic(Base027.Ctl(f, "BGrabar"))
                         Base027.Clic(Base027.Ctl(f, "RepetirEtiquetasToolStripMenuItem"))
                         segundo = DirectCast(Base027.Ctl(f, "LCrotal"), Label).Text
@@ -53,7 +55,7 @@ Public Class VacunoMenusTests
                 StrTrazabilidad.StrT.Doc.MatV.Clasificacion.PantallaClasificacion(Nothing)
                 Dim fmt = b.ST.Core.FormatoPeso
                 Assert.Equal(String.Join("|", {Format(148.0, fmt), Format(150.0, fmt), Format(298.0, fmt)}), netos)
-                Assert.Equal("150|151", b.Valor("SELECT CAST(Bruto1 AS INT) || '|' || CAST(Bruto2 AS INT) FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=1"))
+                Assert.True("150|151|0" = b.Valor("SELECT CAST(Bruto1 AS INT) || '|' || CAST(Bruto2 AS INT) || '|' || CAST(PrecioCompra AS INT) FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=1"), String.Join(" / ", b.Dialogos.Vistos))
                 Base027.Pausa(500)
                 Dim etiquetas = If(IO.Directory.Exists(carpeta), IO.Directory.GetFiles(carpeta).Select(Function(a) IO.File.ReadAllText(a)).ToArray(), {})
                 Assert.True(etiquetas.Count(Function(e) e.StartsWith("^XA^FDES350000001 R3 301")) = 2, String.Join(" / ", etiquetas) & " / " & String.Join(" / ", b.Dialogos.Vistos))

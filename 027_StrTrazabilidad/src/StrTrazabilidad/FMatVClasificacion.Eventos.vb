@@ -23,6 +23,22 @@ Namespace StrTrazabilidad
             SW.Form.__Eventos.KeyPress_CorrigeComa(e)
         End Sub
 
+        ''' <summary>€: the purchase price of the animal in view from its supplier's slaughter tariff, with the grade shown, on the lot's date (as the romaneo's Analizar precio).</summary>
+        Private Sub BAplicarPrecio_Click(sender As Object, e As EventArgs) Handles BAplicarPrecio.Click
+            If LId.Text = "" Then Return
+            Try
+                Dim lineas = _ST.Core.Empresa.MatV.Partidas.Lineas
+                Dim dr As DataRow = lineas.DataRow(LId.Text & "," & LLinea.Text)
+                dr("Clasificacion") = TClasificacion.Text
+                Dim la As New SW.FListaMensajes
+                Dim precio As Decimal
+                lineas.ActualizarPrecio(dr, _ST.Core.Empresa.MatV.Partidas.DimeFechaPartida(LId.Text.A_Integer), precio, la, True)
+                If precio <> 0 Then TPrecio.Text = precio.ToString Else la.ShowDialog()
+            Catch ex As Exception
+                MostrarError(ex, "")
+            End Try
+        End Sub
+
         Private Sub TSB_IncLista_Click(sender As Object, e As EventArgs) Handles TSB_IncLista.Click
             StrT.Doc.MatV.Incidencias.RellenaLvInc(LvInc, LId.Text.A_Integer, LLinea.Text.A_Integer)
         End Sub
