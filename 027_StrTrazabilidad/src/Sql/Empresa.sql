@@ -1,6 +1,6 @@
 -- Empresa.sql: tables of a company database (the one that T_Empresas.Conexion opens).
 -- Columns and types follow what the code reads and writes. The tables that SL.__Estructura
--- declares for a company (MV_*, DocOfe*, DocControlTte, ZI_*, ZS_*, FORM_*, UT_Sql*, WF_*,
+-- declares for a company (MV_*, DocOfe*, ZI_*, ZS_*, FORM_*, UT_Sql*, WF_*,
 -- CFG_Deposito ...) are created by the program's own structure check and are not repeated here.
 -- Plain T-SQL; one statement per ';' at a line end.
 
@@ -445,7 +445,33 @@ CREATE TABLE EDI_RecAdvCab (
     IdCabecera int,
     FechaRec datetime,
     NumAlbaran int,
-    NumPedido int
+    NumPedido int,
+    NumConfirmacion varchar(35),
+    Original bit,
+    FechaDoc datetime,
+    NumAviso varchar(35),
+    Origen varchar(35),
+    Destino varchar(35),
+    Cliente varchar(35),
+    Departamento varchar(35),
+    Proveedor varchar(35),
+    Receptor varchar(35),
+    Muelle varchar(35),
+    Entrega varchar(35),
+    Expedidor varchar(35),
+    Contacto varchar(35),
+    Telefono varchar(35),
+    Fax varchar(35),
+    Email varchar(35),
+    TipoTte varchar(35),
+    MedioTte varchar(35),
+    EanTte varchar(35),
+    Matricula varchar(35),
+    FechaValoracion datetime,
+    FechaCarga datetime,
+    EanAQSFactura varchar(35),
+    FechaPedido datetime,
+    FechaAlbaran datetime
 );
 
 CREATE TABLE EDI_RecAdvCan (
@@ -456,7 +482,15 @@ CREATE TABLE EDI_RecAdvCan (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
-    Observacion text
+    Observacion text,
+    IdCabecera int,
+    IdEmbalaje varchar(35),
+    IdLinea varchar(35),
+    Calif varchar(35),
+    Cantidad decimal(18,4),
+    DiscRep varchar(35),
+    Razon varchar(35),
+    UmCant varchar(35)
 );
 
 CREATE TABLE EDI_RecAdvEmb (
@@ -467,7 +501,12 @@ CREATE TABLE EDI_RecAdvEmb (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
-    Observacion text
+    Observacion text,
+    IdCabecera int,
+    IdEmbalaje varchar(35),
+    Cps varchar(35),
+    CpsPadre varchar(35),
+    CantEmb decimal(18,4)
 );
 
 CREATE TABLE EDI_RecAdvLin (
@@ -482,7 +521,57 @@ CREATE TABLE EDI_RecAdvLin (
     IdCabecera int,
     CANTACEPTADA varchar(50),
     RefCliente varchar(50),
-    Ean varchar(20)
+    Ean varchar(20),
+    IdEmbalaje varchar(35),
+    IdLinea varchar(35),
+    VPromocional varchar(35),
+    RefProveedor varchar(35),
+    Familia varchar(35),
+    Barra varchar(35),
+    Talla varchar(35),
+    Lote varchar(35),
+    Serie varchar(35),
+    NumExp varchar(35),
+    Descripcion varchar(70),
+    TipoArticulo varchar(35),
+    FechaRecepcion datetime,
+    NumAviso varchar(35),
+    NumAlbaran varchar(35),
+    NumPedido varchar(35),
+    Marcas1 varchar(35),
+    Marcas2 varchar(35),
+    Marcas3 varchar(35),
+    Marcas4 varchar(35),
+    Marcas5 varchar(35),
+    SSCC1 varchar(70),
+    SSCC2 varchar(70),
+    SSCC3 varchar(70),
+    SSCC4 varchar(70),
+    SSCC5 varchar(70),
+    LOTE1 varchar(35),
+    LOTE2 varchar(35),
+    LOTE3 varchar(35),
+    LOTE4 varchar(35),
+    LOTE5 varchar(35),
+    CantPedida decimal(18,4),
+    UdPed varchar(35),
+    CantEnviada decimal(18,4),
+    UdEnv varchar(35),
+    CantEntregada decimal(18,4),
+    UdEnt varchar(35),
+    UdAcep varchar(35),
+    CantDevuelta decimal(18,4),
+    MotivoDevolucion varchar(35),
+    CantDestruida decimal(18,4),
+    MotivoDestruccion varchar(35),
+    CantDiferencia decimal(18,4),
+    MotivoDiferencia varchar(35),
+    CantRecibida decimal(18,4),
+    UdRec varchar(35),
+    CantUdExp decimal(18,4),
+    UdExp varchar(35),
+    CantUdBase decimal(18,4),
+    UdBase varchar(35)
 );
 
 CREATE TABLE EDI_RecAdvObs (
@@ -494,7 +583,13 @@ CREATE TABLE EDI_RecAdvObs (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
-    IdCabecera int
+    IdCabecera int,
+    IdObs varchar(35),
+    Texto1 varchar(70),
+    Texto2 varchar(70),
+    Texto3 varchar(70),
+    Texto4 varchar(70),
+    Texto5 varchar(70)
 );
 
 CREATE TABLE ELEM_PROC (
@@ -2498,7 +2593,12 @@ CREATE TABLE TB_ALMACEN_MOV (
     Origen varchar(50),
     Destino varchar(50),
     Puesto varchar(3),
-    CodPedidoDepo varchar(20)
+    CodPedidoDepo varchar(20),
+    Usuario varchar(20),
+    CodArticulo varchar(20),
+    Uds decimal(18,4),
+    PesoNeto decimal(18,4),
+    Tara decimal(18,4)
 );
 
 CREATE TABLE TB_ALM_MOV (
@@ -4452,6 +4552,8 @@ CREATE TABLE TB_PEDIDOS (
     COD_TERCERO varchar(20),
     TIPO_TERCERO varchar(20),
     SIGES_CDDELEGA varchar(50),
+    FechaSincroSGI datetime,
+    FechaSincroROSS datetime,
     REF_PED_CLIENTE varchar(50),
     COD_FACTURA varchar(20),
     ANULADO_POR varchar(50),
@@ -5314,6 +5416,10 @@ CREATE TABLE TB_TIPOS_TERCERO (
     EMPRESA_NEXUS varchar(50),
     CENTRO_COSTE varchar(20),
     ControlLineasExp bit,
+    CUENTA_CLIENTE varchar(20), CUENTA_VENTAS varchar(20), CCLI_ABONOS varchar(20), CCLI_EFECTOS_CARTERA varchar(20), CCLI_EFECTOS_DTO varchar(20),
+    CCLI_ANTICIPOS varchar(20), CCLI_PROVISION varchar(20), CCLI_PAGOS_CUENTA varchar(20), CCLI_IRPF varchar(20), CCLI_IRPF_ALQUILER varchar(20),
+    PREFIJO_CONT varchar(20), CUENTA_PROVEEDOR varchar(20), CUENTA_COMPRAS varchar(20), CPRO_ABONOS varchar(20), CPRO_EFECTOS_PAGAR varchar(20),
+    CPRO_ANTICIPOS varchar(20), CPRO_IRPF varchar(20), CPRO_IRPF_ALQUILER varchar(20),
     PRIMARY KEY (COD_TIPO_TERCERO)
 );
 
@@ -5813,6 +5919,22 @@ CREATE TABLE DocOfeCLin (
 CREATE TABLE DocOfeCRes (
     Id int NOT NULL, Linea int NOT NULL, CodIva varchar(20), TipoIva float, TipoRe float,
     PRIMARY KEY (Id, Linea)
+);
+
+-- Transport control sheets (StrT.Doc.AlbV.ControlTte: FAlbVLista's "Generar documento de control
+-- de transporte", FAlbVHojaControlTte/Lista): the columns that ControlTte.CargarEstructura declares.
+CREATE TABLE DocControlTte (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TipoDoc varchar(4), SubTipo varchar(1), EsCompra bit, Fecha datetime, Referencia varchar(30), Estado varchar(1),
+    UsuarioCreacion varchar(10), FechaCreacion datetime, EquipoCreacion varchar(30), FechaModificacion datetime,
+    EquipoModificacion varchar(30), UsuarioImpresion varchar(10), FechaImpresion datetime, NumImpresiones int,
+    UsuarioConformacion varchar(10), FechaConformacion datetime,
+    RepartoPropio bit, Repartidor varchar(10), Ruta varchar(10), Vehiculo varchar(15),
+    RepartoExterno bit, Transportista varchar(18), ImpTransporte float, DocTransporte int, Matricula varchar(15),
+    Conductor varchar(50), DniConductor varchar(15),
+    NumeroLineas int, KgNetoDoc float, KgBrutoDoc float, KgBrutoBascula float, Unidades float, Bultos float,
+    Palets float, Cajas float, BandejasG float, BandejasP float, Contenedores float, Carros float, Perchas float,
+    ObsExternas text, ObsInternas text, ObsTransporte text
 );
 
 CREATE TABLE D_Tipos_Operacion (

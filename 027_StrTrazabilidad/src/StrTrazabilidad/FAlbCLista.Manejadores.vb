@@ -43,7 +43,7 @@ Partial Friend Class FAlbCLista
         If cod <> "" Then Doc.AlbC.ImprimeAlbaran(cod)
     End Sub
 
-    Private Sub ImprimirListaElementosMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirListaElementosMenuItem.Click
+    Private Sub ImprimirListaElementosMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirListaElementosMenuItem.Click, TSB_ListaPesadas.Click
         Dim cod As String = CodPedidoActual()
         If cod <> "" Then Doc.AlbC.ImprimeListaPesadas(cod)
     End Sub
@@ -52,6 +52,11 @@ Partial Friend Class FAlbCLista
         Dim cod As String = CodPedidoActual()
         If cod = "" Then Exit Sub
         If AnularPedidoCompra(cod) Then RellenaLV()
+    End Sub
+
+    Private Sub ReorganizarMenuItem_Click(sender As Object, e As EventArgs) Handles ReorganizarMenuItem.Click
+        Dim cod As String = CodPedidoActual()
+        If cod <> "" AndAlso Doc.AlbC.PantallaReorganizar(cod) Then RellenaLV()
     End Sub
 
     Private Sub BorrarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BorrarToolStripMenuItem.Click

@@ -1,0 +1,263 @@
+Imports System.IO
+
+''' <summary>
+''' The outside systems of 027 through the paths its INICIAR options take: EDI (Edicom ORDERS and
+''' RECADV files in the folder the parameters name), SGI (its database on the SQL Server stand-in),
+''' and the rules and error paths those imports rest on. Files are written in the fixed-position
+''' layout the importers read.
+''' </summary>
+Public Class ExternosTests
+
+    Private Shared ReadOnly Carpeta As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EDI")
+
+    Private Shared Sub Parametros(b As Base027, ParamArray pv()() As String)
+        For Each p In pv
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='" & p(0) & "'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('" & p(0) & "', '" & p(1) & "', '*', '*', '*')")
+        Next
+        b.ST.Core.IniciarParametros = True
+    End Sub
+
+    ' A fixed-position record: each (1-based position, text) placed over spaces.
+    Private Shared Function Registro(largo As Integer, ParamArray campos() As Object) As String
+        Dim c = New String(" "c, largo).ToCharArray
+        For i = 0 To campos.Length - 1 Step 2
+            Dim t = CStr(campos(i + 1))
+            t.CopyTo(0, c, CInt(campos(i)) - 1, t.Length)
+        Next
+        Return New String(c)
+    End Function
+
+    ' Customer CE1 (buyer EAN 8400000000017, tariff none), articles ED1 (EAN 8410000000019) and
+    ' ED002, the company's own EAN on its delegation, and the EDI files' parameters.
+    Private Shared Sub DatosEdi(b As Base027)
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='CLE'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('CLE', 'Clientes EDI', 'C', 'A')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='CE1'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION, EDI_EANCOMPRADOR) VALUES ('CE1', 'Cliente EDI', 'CLE', 'A', '8400000000017')")
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('ED1','ED002')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, COD_EAN, CH_VENTAS, TIPO_PRECIO) VALUES ('ED1', 'Lomo EDI', '8410000000019', 1, 0)")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_VENTAS, TIPO_PRECIO) VALUES ('ED002', 'Paleta EDI', 1, 0)")
+        b.Sql("UPDATE TB_DELEGACIONES SET EAN='8400000000994' WHERE Empresa='EMP1' AND Delegacion='01'")
+        Dim docs = b.ST.Core.Empresa.Docs
+        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CE1')")
+        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CE1'")
+        If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
+        Directory.CreateDirectory(Carpeta)
+        Parametros(b, {"EdiCom_PedArchCabec", Path.Combine(Carpeta, "ORDERS_CAB.TXT")}, {"EdiCom_PedArchLin", Path.Combine(Carpeta, "ORDERS_LIN.TXT")},
+                   {"EdiPedVPrecioArchivo", "1"})
+    End Sub
+
+    ' An ORDERS header (number, type, reference, dates yyyyMMdd, buyer and delivery EANs, supplier
+    ' EAN) and its lines (number, line, article EAN or our reference, quantity, unit, price x1000).
+    Private Shared Sub Orders(numero As String, tipo As String, eanCliente As String)
+        File.WriteAllText(Path.Combine(Carpeta, "ORDERS_CAB.TXT"),
+                          Registro(400, 1, numero.PadLeft(8), 9, tipo, 15, "REF-" & numero, 30, "20261212", 42, "20261212",
+                                   147, eanCliente, 164, eanCliente, 249, "8400000000994") & vbCrLf)
+        File.WriteAllText(Path.Combine(Carpeta, "ORDERS_LIN.TXT"),
+                          Registro(410, 1, numero.PadLeft(8), 9, "00001", 14, "8410000000019", 257, "12.5", 272, "KGM", 354, "00007500") & vbCrLf &
+                          Registro(410, 1, numero.PadLeft(8), 9, "00002", 82, "ED002", 257, "3.0", 272, "PCE", 354, "00004200") & vbCrLf)
+    End Sub
+
+    ' INICIAR:PEDV:EDI's path: the order in the ORDERS files becomes a sales order of the customer
+    ' whose buyer EAN it names, one line per file line at the file's prices, and the files are
+    ' renamed as done.
+    <Fact>
+    Public Sub PedidosEdi_ImportaElPedidoDeLosArchivos()
+        Using b As New Base027
+            DatosEdi(b)
+            Orders("4711", "220", "8400000000017")
+            Assert.True(StrTrazabilidad.StrT.Doc.Edi.ImportarPedidosEdi(True), String.Join(" / ", b.Dialogos.Vistos))
+            Dim docs = b.ST.Core.Empresa.Docs
+            Dim cod = "0004711" & Format(Now, "ddMMyy") & "00"
+            Assert.Equal("CE1", b.Valor("SELECT COD_TERCERO FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
+            Assert.Equal("REF-4711", b.Valor("SELECT REF_PED_CLIENTE FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
+            Dim t = b.ST.Core.dbE.DataTable("SELECT COD_ARTICULO, UDS, PESO, PRECIO FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "' ORDER BY COD_ARTICULO")
+            Assert.Equal({"ED002", "ED1"}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+            Assert.Equal(3.0, CDbl(t.Rows(0)("UDS")), 3)
+            Assert.Equal(12.5, CDbl(t.Rows(1)("PESO")), 3)
+            Assert.Equal(4.2, CDbl(t.Rows(0)("PRECIO")), 3)
+            Assert.Equal(7.5, CDbl(t.Rows(1)("PRECIO")), 3)
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_ALBV_CAB_BUZON"))
+            Assert.False(File.Exists(Path.Combine(Carpeta, "ORDERS_CAB.TXT")))
+            Assert.Equal(2, Directory.GetFiles(Carpeta, "ORDERS_*.TXT*.txt").Length)
+        End Using
+    End Sub
+
+    ' A buyer EAN that no customer has: the run is cancelled, no order is made, the mailbox is
+    ' emptied and the files go back under their names for the next run.
+    <Fact>
+    Public Sub PedidosEdi_ClienteDesconocido_NoImportaYDejaLosArchivos()
+        Using b As New Base027
+            DatosEdi(b)
+            Orders("4712", "220", "8400000009999")
+            Assert.False(StrTrazabilidad.StrT.Doc.Edi.ImportarPedidosEdi(True))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE REF_PED_CLIENTE='REF-4712'"))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_ALBV_CAB_BUZON"))
+            Assert.True(File.Exists(Path.Combine(Carpeta, "ORDERS_CAB.TXT")))
+            Assert.True(File.Exists(Path.Combine(Carpeta, "ORDERS_LIN.TXT")))
+        End Using
+    End Sub
+
+    ' A RECADV (receipt advice) of delivery note ALB-RC1: header (type 352), one package and the
+    ' line of article EAN 8410000000019 ordered 12, accepted 10.
+    Private Shared Sub RecAdv(b As Base027, tipo As String)
+        If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
+        Directory.CreateDirectory(Carpeta)
+        b.Sql("DELETE FROM EDI_RecAdvCab")
+        b.Sql("DELETE FROM EDI_RecAdvLin")
+        Parametros(b, {"EdiCom_RecAdvCab", Path.Combine(Carpeta, "RECADV_CAB.TXT")}, {"EdiCom_RecAdvEmb", Path.Combine(Carpeta, "RECADV_EMB.TXT")},
+                   {"EdiCom_RecAdvLin", Path.Combine(Carpeta, "RECADV_LIN.TXT")}, {"Edicom_RecAdvLogFile", Path.Combine(Carpeta, "..", "RecAdv.log")})
+        File.WriteAllText(Path.Combine(Carpeta, "RECADV_CAB.TXT"),
+                          Registro(560, 1, "7", 11, "RC-7", 46, tipo, 49, "9", 52, "202612121000", 64, "202612121000", 111, "77", 146, "4711",
+                                   181, "8400000000017", 249, "8400000000994") & vbCrLf)
+        File.WriteAllText(Path.Combine(Carpeta, "RECADV_EMB.TXT"), Registro(60, 1, "7", 11, "1", 21, "1", 45, "1") & vbCrLf)
+        File.WriteAllText(Path.Combine(Carpeta, "RECADV_LIN.TXT"),
+                          Registro(1330, 1, "7", 11, "1", 21, "1", 31, "8410000000019", 254, "Lomo EDI", 374, "77", 1144, "12", 1189, "10", 1258, "10") & vbCrLf)
+    End Sub
+
+    ' INICIAR:ALBV:EDI's path: the receipt advice's header and line are stored for matching with
+    ' the delivery note, and the files are renamed as done.
+    <Fact>
+    Public Sub RecAdvEdi_ImportaLaConfirmacionDeRecepcion()
+        Using b As New Base027
+            RecAdv(b, "352")
+            Assert.True(StrTrazabilidad.StrT.Doc.Edi.ImportarConfirmacionRecepcionEdi(Nothing), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("77", b.Valor("SELECT NumAlbaran FROM EDI_RecAdvCab WHERE IdCabecera=7"))
+            Assert.Equal("10", b.Valor("SELECT CantAceptada FROM EDI_RecAdvLin WHERE IdCabecera=7 AND Ean='8410000000019'"))
+            Assert.Empty(Directory.GetFiles(Carpeta, "RECADV_???.TXT"))
+        End Using
+    End Sub
+
+    ' A header of another type than 352 is refused: nothing stored, and its claimed files ("-")
+    ' stop the next run until someone deals with them.
+    <Fact>
+    Public Sub RecAdvEdi_TipoQueNoEsRecadv_NoGrabaYBloqueaLaSiguiente()
+        Using b As New Base027
+            RecAdv(b, "351")
+            Assert.False(StrTrazabilidad.StrT.Doc.Edi.ImportarConfirmacionRecepcionEdi(Nothing))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM EDI_RecAdvCab"))
+            Assert.True(File.Exists(Path.Combine(Carpeta, "RECADV_CAB.TXT-")))
+            File.WriteAllText(Path.Combine(Carpeta, "RECADV_CAB.TXT"), File.ReadAllText(Path.Combine(Carpeta, "RECADV_CAB.TXT-")).Replace("351", "352"))
+            Assert.False(StrTrazabilidad.StrT.Doc.Edi.ImportarConfirmacionRecepcionEdi(Nothing))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM EDI_RecAdvCab"))
+        End Using
+    End Sub
+
+    ' SGI's database (stubs/SGI) made afresh, and the company's StrSincro template SGI1 that the
+    ' parameter AlbVSincroSGI names: each order (alias C, as the export's condition names it) into
+    ' SGI's PEDIDOS_STR, the order marked FechaSincroSGI once inserted.
+    Private Shared Sub DatosSgi(b As Base027)
+        Dim stubs = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "SGI"))
+        Base027.Crear(stubs, "SGI", "SGI.sql")
+        Dim db = b.ST.Core.dbE
+        Assert.True(StrSincro.ClSincro.ComprobarEstructura(db))
+        For Each t In {"ZS_SINCRO_CAB", "ZS_SINCRO_SECC", "ZS_SINCRO_OBJ"}
+            b.Sql("DELETE FROM " & t & " WHERE CODIGO='SGI1'")
+        Next
+        db.NuevoRegistro("ZS_SINCRO_CAB", {"CODIGO", "NOMBRE", "CONEX_TIPO", "DEST_TIPO", "DEST_CADENA", "COMPROBAR_EXISTE", "DUPL_REEMPLAZAR"},
+                         {"SGI1", "Pedidos a SGI", 0, 1, "server=localhost;database=SGI", True, True})
+        db.NuevoRegistro("ZS_SINCRO_SECC", {"CODIGO", "SECCION", "NOMBRE", "ORDEN", "TIPO", "CAMPOS1", "TABLAS", "TABLA_DESTINO", "TIPO_DATOS", "CAMPOS_CLAVE_OR", "CAMPOS_CLAVE_DS", "ACC_INSERTADO"},
+                         {"SGI1", 1, "Pedidos", 1, "N", "C.COD_PEDIDO,C.COD_TERCERO,C.FECHA_ENTREGA,C.REF_PED_CLIENTE", "TB_PEDIDOS C", "PEDIDOS_STR", "L", "COD_PEDIDO", "COD_PEDIDO", "FechaSincroSGI={NOW_H}"})
+        db.NuevoRegistro("ZS_SINCRO_OBJ", {"CODIGO", "SECCION", "OBJETO", "ORDEN", "CAMPO_ORIGEN", "TIPO"}, {"SGI1", 1, 1, 1, "*", "C"})
+        b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO='SGI-0001'")
+        b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, COD_TERCERO, FECHA_ENTREGA, REF_PED_CLIENTE) VALUES ('SGI-0001', '00909', '2026-12-16', 'ROSS-1')")
+    End Sub
+
+    ' INICIAR:PEDV:SGI_ROSS's export of an open order: the template copies it into SGI's database
+    ' and marks it as sent, so the option's next run leaves it out.
+    <Fact>
+    Public Sub SgiRoss_ExportaElPedidoASgi()
+        Using b As New Base027
+            DatosSgi(b)
+            Parametros(b, {"AlbVSincroSGI", "SGI1"}, {"AlbVSincroROSS", ""})
+            Dim lista As New SW.FListaMensajes
+            Assert.True(StrTrazabilidad.StrT.Doc.PedV.ExportarSgiRoss("SGI-0001", lista))
+            Dim sgi As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=localhost;database=SGI", "SGI")
+            Assert.Equal("ROSS-1", sgi.DimeValorCampo("SELECT REF_PED_CLIENTE FROM PEDIDOS_STR WHERE COD_PEDIDO='SGI-0001'").ToString)
+            sgi.Conexion.Close()
+            Assert.NotEqual("", b.Valor("SELECT FechaSincroSGI FROM TB_PEDIDOS WHERE COD_PEDIDO='SGI-0001'"))
+        End Using
+    End Sub
+
+    ' With no template named for SGI or ROSS nothing is sent and the log says which is missing.
+    <Fact>
+    Public Sub SgiRoss_SinPlantilla_NoExporta()
+        Using b As New Base027
+            Parametros(b, {"AlbVSincroSGI", ""}, {"AlbVSincroROSS", ""})
+            Dim lista As New SW.FListaMensajes
+            Assert.False(StrTrazabilidad.StrT.Doc.PedV.ExportarSgiRoss("SGI-0001", lista))
+            Assert.Contains("No se ha definido la plantilla", lista.TextoLineas)
+        End Using
+    End Sub
+
+    ' The KJ host's database (stubs/KJ) with two weighings of line 12: one of product 501 (article
+    ' KJ1) and one of a product no article has.
+    Private Shared Function DatosKj(b As Base027) As SW.__DB
+        Dim stubs = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "KJ"))
+        Base027.Crear(stubs, "KJ", "KJ.sql")
+        Dim kj As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=localhost;database=KJ", "KJ")
+        kj.EjecutarSql("INSERT INTO t_Host_ExportProductionStatistics (ID, Resource, ProductID, ProductName, BatchName, Amount, ProductionDate) VALUES (1, '12', '501', 'LOMO KJ', 'L2026', 9.75, '2026-12-14')", False)
+        kj.EjecutarSql("INSERT INTO t_Host_ExportProductionStatistics (ID, Resource, ProductID, ProductName, BatchName, Amount, ProductionDate) VALUES (2, '12', '999', 'DESCONOCIDO', 'L2026', 5, '2026-12-14')", False)
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='KJ1'")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, KJ_ProductId, TIPO_PRECIO) VALUES ('KJ1', 'Lomo KJ', '501', 0)")
+        b.Sql("DELETE FROM ELEM_RECEPCION WHERE COD_ARTICULO='KJ1'")
+        Parametros(b, {"KJ_CadenaConexion", "server=localhost;database=KJ"}, {"KJ_Resource_PT", "12"})
+        Return kj
+    End Function
+
+    ' The timer's task KJ_PT: the line's weighing of a known product becomes an element of its
+    ' article and is marked taken in the host; one of an unknown product is told and left there.
+    <Fact>
+    Public Sub KjPesadas_ImportaLasDelArticuloYDejaLasDesconocidas()
+        Using b As New Base027
+            Dim kj = DatosKj(b)
+            Dim info As New ListBox, n As Integer
+            Assert.True(StrTrazabilidad.StrT.Datos.Almacen.KJ.ImportarPesadas("PT", info, n))
+            Assert.Equal(1, n)
+            ' 9.75 kg, lot by production date (year and Julian day: 14/12/2026 is 26348).
+            Assert.Equal("9.75|26348", b.Valor("SELECT CAST(PESO_BRUTO AS varchar(20)) + '|' + Lote FROM ELEM_RECEPCION WHERE COD_ARTICULO='KJ1'"))
+            Assert.Equal("I", kj.DimeValorCampo("SELECT SortGroup FROM t_Host_ExportProductionStatistics WHERE ID=1").ToString)
+            Assert.Equal("", kj.DimeValorCampo("SELECT COALESCE(SortGroup,'') FROM t_Host_ExportProductionStatistics WHERE ID=2").ToString)
+            Assert.Contains(info.Items.Cast(Of String), Function(l) l.Contains("ARTICULO INCORRECTO: PRODUCT ID=999"))
+            kj.Conexion.Close()
+        End Using
+    End Sub
+
+    ' The timer's task MECALUX_CEP on the SGA's result files (CEP*.txt in MecaluxRutaCEP: the
+    ' element's 13-digit ID first, its result last, 0 = passed): the passed box stops being
+    ' provisional and its file goes to MecaluxRutaOk; the failed one (in store) goes to location MEC_ERR and its
+    ' file to MecaluxRutaKo.
+    <Fact>
+    Public Sub MecaluxCep_ElTemporizadorValidaLaCajaBuenaYApartaLaMala()
+        Using b As New Base027
+            Dim cep = Path.Combine(Carpeta, "CEP"), ok = Path.Combine(Carpeta, "OK"), ko = Path.Combine(Carpeta, "KO")
+            If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
+            For Each d In {cep, ok, ko}
+                Directory.CreateDirectory(d)
+            Next
+            Parametros(b, {"MecaluxRutaCEP", cep}, {"MecaluxRutaOk", ok}, {"MecaluxRutaKo", ko})
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('8400000000701','8400000000702')")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, PROVISIONAL, COD_UBICACION, Destino) VALUES ('8400000000701', 'ED1', 10, 1, 'EXP', 'Almacen')")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, PROVISIONAL, COD_UBICACION, Destino) VALUES ('8400000000702', 'ED1', 11, 1, 'EXP', 'Almacen')")
+            File.WriteAllText(Path.Combine(cep, "CEP0701.txt"), "8400000000701 SERE51000320100000003" & "0" & vbCr & vbLf)
+            File.WriteAllText(Path.Combine(cep, "CEP0702.txt"), "8400000000702 SERE51000320100000003" & "5" & vbCr & vbLf)
+            b.Sql("DELETE FROM TbTemporizadorTareas")
+            b.Sql("INSERT INTO TbTemporizadorTareas (tarea,DESCRIPCION,Ciclos) VALUES ('MECALUX_CEP','Resultados Mecalux',1)")
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(f, "TemporizadorToolStripMenuItem"))
+            Dim tm = Base027.Abierto("FTemporizador")
+            DirectCast(Base027.Ctl(tm, "RaIniciar"), RadioButton).Checked = True
+            Base027.Llamar(tm, "Timer1_Tick", Nothing, EventArgs.Empty)
+            DirectCast(Base027.Ctl(tm, "RaDetener"), RadioButton).Checked = True
+            tm.Close()
+            b.Sql("DELETE FROM TbTemporizadorTareas")
+            Assert.Equal("0|EXP", b.Valor("SELECT CAST(PROVISIONAL AS varchar(5)) + '|' + COD_UBICACION FROM ELEM_RECEPCION WHERE ID='8400000000701'"))
+            Assert.Equal("1|MEC_ERR", b.Valor("SELECT CAST(PROVISIONAL AS varchar(5)) + '|' + COD_UBICACION FROM ELEM_RECEPCION WHERE ID='8400000000702'"))
+            Assert.True(File.Exists(Path.Combine(ok, "CEP0701.txt")))
+            Assert.True(File.Exists(Path.Combine(ko, "CEP0702.txt")))
+            Assert.Empty(Directory.GetFiles(cep))
+        End Using
+    End Sub
+
+End Class
