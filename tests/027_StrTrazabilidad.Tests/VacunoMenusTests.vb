@@ -131,4 +131,36 @@ Public Class VacunoMenusTests
         End Using
     End Sub
 
+    ' Lots list: Selección > Cambiar > Valor de campo writes the field and value asked on the lots
+    ' chosen; Actual > Activar lifts the annulment of the lot in focus.
+    <Fact>
+    Public Sub Partidas_ValorDeCampoDeLasElegidas_YActivarLaAnulada()
+        Using b As New Base027
+            Dim id = PartidaEnMatanza(b, "P", "ES350000031")
+            Dim respuestas As New Queue(Of String)({"Guia", "G-35B"})
+            Dim entrada As Action(Of Form) = Nothing
+            entrada = Sub(x)
+                          b.Dialogos.Acciones("XF_Inputbox") = entrada
+                          DirectCast(Base027.Ctl(x, "TRespuesta"), TextBox).Text = respuestas.Dequeue()
+                          Base027.Clic(Base027.Ctl(x, "BAceptar"))
+                      End Sub
+            b.Dialogos.Acciones("XF_Inputbox") = entrada
+            b.Dialogos.Respuesta = DialogResult.Yes
+            b.Dialogos.Acciones("FMatVPartidas") =
+                Sub(lista)
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "G35"
+                    Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
+                    Dim v = DirectCast(DirectCast(Base027.Ctl(lista, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                    v.SelectAll()
+                    Base027.Clic(Base027.Ctl(lista, "SeleccionCambiarValorDeCampoMenuItem"))
+                    v.FocusedRowHandle = v.RowCount - 1
+                    b.Sql("UPDATE MV_Partidas SET FechaAnulacion='" & Today.ToString("yyyy-MM-dd") & "' WHERE Id=" & id)
+                    Base027.Clic(Base027.Ctl(lista, "ActualActivarMenuItem"))
+                    lista.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
+            Assert.Equal("G-35B|-", b.Valor("SELECT Guia || '|' || COALESCE(FechaAnulacion, '-') FROM MV_Partidas WHERE Id=" & id))
+        End Using
+    End Sub
+
 End Class
