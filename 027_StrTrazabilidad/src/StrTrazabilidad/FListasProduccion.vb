@@ -70,18 +70,28 @@ Namespace StrTrazabilidad
         End Sub
     End Class
 
-    ''' <summary>The traceability of the elements: those that match the lot, second lot, series, origin, ear tag, lot, part, cutting and operator given, between two dates.</summary>
+    ''' <summary>
+    ''' The traceability of the elements: those that match the lot, second lot, series, origin, ear tag, lot, part,
+    ''' cutting and operator given, between two dates. An ID typed in its box gives that element's lot (a box shipped),
+    ''' and each element shows the purchase document it was received on (supplier and note).
+    ''' </summary>
     Public Class FTrazabilidad
         Inherits FListaDatos
         Public z_FechaDesde, z_FechaHasta, z_Lote, z_Lote2, z_SeriePr, z_IdOrigen, z_Crotal, z_PartidaT, z_Parte, z_Despiece, z_Operario As String
+        Private ReadOnly TId, TLote As TextBox
         Public Sub New()
             Text = "Trazabilidad"
+            TId = NuevoFiltro("ID", 160)
+            TLote = NuevoFiltro("Lote")
         End Sub
         Protected Overrides Sub Preparar()
-            Consulta("SELECT ID,COD_ARTICULO,Lote,LOTE2,ID_INICIAL,Crotal,ParteOrigen,despiece,Origen,Destino,PESO_BRUTO,TARA,Cantidad,FECHA_PROD FROM ELEM_RECEPCION", "FECHA_PROD,ID",
-                     ("FECHA_PROD>=?", If(IsDate(z_FechaDesde), CDate(z_FechaDesde), Nothing)), ("FECHA_PROD<?", If(IsDate(z_FechaHasta), CDate(z_FechaHasta).AddDays(1), Nothing)),
-                     ("Lote=?", z_Lote), ("LOTE2=?", z_Lote2), ("SERIE_PR=?", z_SeriePr), ("ID_INICIAL=?", z_IdOrigen), ("Crotal=?", z_Crotal),
-                     ("PartidaT=?", z_PartidaT), ("ParteOrigen=?", z_Parte), ("despiece=?", z_Despiece), ("COD_PERSONAL=?", z_Operario))
+            Consulta("SELECT E.ID,E.COD_ARTICULO,E.Lote,E.LOTE2,E.ID_INICIAL,E.Crotal,E.ParteOrigen,E.despiece,E.Origen,E.Destino,E.PESO_BRUTO,E.TARA,E.Cantidad,E.FECHA_PROD," &
+                     "E.CodPedidoCompra,COALESCE(C.COD_TERCERO,'') AS Proveedor,COALESCE(C.REF_TERCERO,'') AS Albaran,E.COD_PEDIDO_VENTA" &
+                     " FROM ELEM_RECEPCION E LEFT JOIN " & StrT.Doc.AlbC.Tabla() & " C ON C.COD_PEDIDO=E.CodPedidoCompra", "E.FECHA_PROD,E.ID",
+                     ("E.FECHA_PROD>=?", If(IsDate(z_FechaDesde), CObj(CDate(z_FechaDesde)), Nothing)), ("E.FECHA_PROD<?", If(IsDate(z_FechaHasta), CObj(CDate(z_FechaHasta).AddDays(1)), Nothing)),
+                     ("E.Lote=?", If(TLote.Text <> "", TLote.Text, z_Lote)), ("E.Lote=(SELECT Lote FROM ELEM_RECEPCION WHERE ID=?)", TId.Text.Trim),
+                     ("E.LOTE2=?", z_Lote2), ("E.SERIE_PR=?", z_SeriePr), ("E.ID_INICIAL=?", z_IdOrigen), ("E.Crotal=?", z_Crotal),
+                     ("E.PartidaT=?", z_PartidaT), ("E.ParteOrigen=?", z_Parte), ("E.despiece=?", z_Despiece), ("E.COD_PERSONAL=?", z_Operario))
         End Sub
     End Class
 

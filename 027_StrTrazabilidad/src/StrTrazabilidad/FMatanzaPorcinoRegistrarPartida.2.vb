@@ -16,5 +16,67 @@ Partial Public Class FMatanzaPorcinoRegistrarPartida
         MyBase.Dispose(disposing)
     End Sub
 
+    ' The planning line of a supplier on a day (TB_MATANZA_PLANIF): a new one (no supplier given),
+    ' or the one of z_Proveedor, z_Fecha and z_Linea; with z_SoloRegistro only its lot is registered.
+    Private Sub FMatanzaPorcinoRegistrarPartida_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Try
+            KeyPreview = True
+            CoTipoCompra.Items.AddRange({"VIVO", "CANAL"})
+            TFecha.Text = Format(If(z_Proveedor = "", _ST.Core.Fecha, z_Fecha), "d")
+            If z_Proveedor = "" Then Return
+            TTercero.Text = z_Proveedor
+            TLinea.Text = z_Linea.ToString
+            Dim r = ConsultaDT(_Sesion.Db, "SELECT * FROM TB_MATANZA_PLANIF WHERE PROVEEDOR=@p0 AND FECHA=@p1 AND LINEA=@p2", z_Proveedor, z_Fecha.Date, z_Linea)
+            If r.Rows.Count = 0 Then Return
+            Dim v = r.Rows(0)
+            TTipoMat.Text = v("TipoMat") & "" : TUds.Text = v("N_UDS") & "" : CoTipoCompra.Text = v("TIPO_COMPRA") & ""
+            TPrecioVivo.Text = v("PRECIO_VIVO") & "" : TPrecioCanal.Text = v("PRECIO_CANAL") & "" : TPorcDescuento.Text = v("P_DTO") & ""
+            ChTransporte.Checked = SL.__DB.__A_Boolean(v("CH_TRANSPORTE")) : TTteCodigo.Text = v("COD_TRANSPORT") & "" : TImporteTte.Text = v("TTE_BASE_EUR") & ""
+            TPartida.Text = v("partida") & "" : TUdsEvdebex.Text = v("N_UDS_EVDEBEX") & "" : TGuia.Text = v("Guia") & "" : TExplotacion.Text = v("EXPLOTACION") & ""
+            ChCompra.Checked = SL.__DB.__A_Boolean(v("EsCompra")) : ChMaquila.Checked = SL.__DB.__A_Boolean(v("EsMaquila"))
+            GrPlanificacion.Enabled = Not z_SoloRegistro
+            GrValoracion.Enabled = Not z_SoloRegistro
+            GrDatosPrincipales.Enabled = False
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub FMatanzaPorcinoRegistrarPartida_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F3 Then TSB_Aceptar_Click(Nothing, Nothing)
+    End Sub
+
+    Private Sub TSB_Cancelar_Click(sender As Object, e As EventArgs) Handles TSB_Cancelar.Click
+        Close()
+    End Sub
+
+    ' Saves the line: the supplier must exist and the date be valid; a new line takes the next
+    ' line number of the supplier on that day.
+    Private Sub TSB_Aceptar_Click(sender As Object, e As EventArgs) Handles TSB_Aceptar.Click
+        Try
+            Dim nombre = ConsultaValor(_Sesion.Db, "SELECT NOMBRE FROM " & _ST.Core.Empresa.TablaTerceros & " WHERE COD_TERCERO=@p0", TTercero.Text.Trim)
+            If TTercero.Text.Trim = "" OrElse nombre Is Nothing Then MsgBox("PROVEEDOR INCORRECTO") : Return
+            If Not IsDate(TFecha.Text) Then MsgBox("FECHA INCORRECTA") : Return
+            Dim fecha = CDate(TFecha.Text).Date
+            Dim linea = SL.__DB.__A_Integer(TLinea.Text)
+            If linea = 0 Then linea = ClMatanzaPorcino.Planificacion.DimeLinea(TTercero.Text.Trim, fecha)
+            Dim valores As Object() = {TTercero.Text.Trim, fecha, linea, TTipoMat.Text, SL.__DB.__A_Integer(TUds.Text), CoTipoCompra.Text,
+                SL.__DB.__A_Double(TPrecioVivo.Text), SL.__DB.__A_Double(TPrecioCanal.Text), SL.__DB.__A_Double(TPorcDescuento.Text), ChTransporte.Checked,
+                TTteCodigo.Text, SL.__DB.__A_Double(TImporteTte.Text), If(TPartida.Text.Trim = "", Nothing, TPartida.Text.Trim),
+                SL.__DB.__A_Integer(TUdsEvdebex.Text), TGuia.Text, TExplotacion.Text, ChCompra.Checked, ChMaquila.Checked}
+            If EjecutarParam(_Sesion.Db, "UPDATE TB_MATANZA_PLANIF SET TipoMat=@p3,N_UDS=@p4,TIPO_COMPRA=@p5,PRECIO_VIVO=@p6,PRECIO_CANAL=@p7,P_DTO=@p8,CH_TRANSPORTE=@p9," &
+                             "COD_TRANSPORT=@p10,TTE_BASE_EUR=@p11,partida=@p12,N_UDS_EVDEBEX=@p13,Guia=@p14,EXPLOTACION=@p15,EsCompra=@p16,EsMaquila=@p17" &
+                             " WHERE PROVEEDOR=@p0 AND FECHA=@p1 AND LINEA=@p2", valores) = 0 Then
+                EjecutarParam(_Sesion.Db, "INSERT INTO TB_MATANZA_PLANIF (Proveedor,FECHA,LINEA,TipoMat,N_UDS,TIPO_COMPRA,PRECIO_VIVO,PRECIO_CANAL,P_DTO,CH_TRANSPORTE," &
+                              "COD_TRANSPORT,TTE_BASE_EUR,partida,N_UDS_EVDEBEX,Guia,EXPLOTACION,EsCompra,EsMaquila)" &
+                              " VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,@p17)", valores)
+            End If
+            DialogResult = DialogResult.OK
+            Close()
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
 End Class
 End Namespace

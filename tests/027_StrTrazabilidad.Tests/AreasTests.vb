@@ -1,0 +1,136 @@
+Imports System.IO
+
+''' <summary>
+''' Jobs across areas (issue 33): a shipped box's lot followed back to its reception in
+''' FTrazabilidad, the reception label, the print after Expedición directa's close, and the pig
+''' line's planning and weighing; on workstation 001's TCP scale and label printer (stand-ins of
+''' stubs/), parameters set through FMain › Parametrización as the program sets them.
+''' </summary>
+Public Class AreasTests
+
+    ' Supplier PT1, customer CT1, raw material CANALT, product LOMOT, the reception's counter.
+    Private Shared Sub Datos(b As Base027)
+        For Each t In {("PRT", "P", "PT1", "Proveedor Traza"), ("CLT", "C", "CT1", "Cliente Traza")}
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='" & t.Item1 & "'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('" & t.Item1 & "', 'T', '" & t.Item2 & "', 'A')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & t.Item3 & "'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('" & t.Item3 & "', '" & t.Item4 & "', '" & t.Item1 & "', 'A')")
+        Next
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('CANALT','LOMOT')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('CANALT', 'Canal traza', 0)")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS, TIPO_PRECIO) VALUES ('LOMOT', 'Lomo traza', '', 1, 0)")
+        b.Sql("DELETE FROM ELEM_RECEPCION WHERE COD_ARTICULO IN ('CANALT','LOMOT')")
+        b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='CAMT'")
+        b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('CAMT', 'Camara traza')")
+        b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC'")
+        b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PA', 'EMP1', '01', '9999', 50, 0, 1)")
+    End Sub
+
+    ' FMain › Parametrización › Nuevo: the parameter's value for everyone (its close clears the core's cache).
+    Private Shared Sub Parametro(b As Base027, nombre As String, valor As String)
+        Dim m = b.Mostrar(New LorvaRa.FMain)
+        b.Dialogos.Acciones("FParametros") = Sub(w)
+                                                 DirectCast(Base027.Ctl(w, "TParametro"), TextBox).Text = nombre
+                                                 b.Dialogos.Acciones("XF_Inputbox") = Sub(i)
+                                                                                          CerradorDialogos.Todos(i).OfType(Of TextBox).First.Text = valor
+                                                                                          i.AcceptButton.PerformClick()
+                                                                                      End Sub
+                                                 Base027.Clic(CerradorDialogos.Todos(w).First(Function(c) c.Text = "Nuevo"))
+                                                 w.Close()
+                                             End Sub
+        Base027.Clic(Base027.Ctl(m, "ParametrizacionMenuItem"))
+        m.Close()
+    End Sub
+
+    ' INICIAR:RECEPCION's path: no previous order, supplier PT1, its note; CANALT weighed on the
+    ' scale. Returns the element received.
+    Private Shared Function Recepcion(b As Base027, albaran As String) As String
+        b.Dialogos.Respuesta = DialogResult.Yes
+        Dim pesaje As Action(Of Form) = Nothing
+        pesaje = Sub(f)
+                     If Base027.Ctl(f, "Visor1").Logistica Is Nothing Then b.Dialogos.Acciones("FOpPesaje") = pesaje : Return
+                     Dim destino = DirectCast(Base027.Ctl(f, "CoDetalleDestino"), ComboBox)
+                     destino.SelectedIndex = destino.Items.Count - 1
+                     DirectCast(Base027.Ctl(f, "TCodArticulo"), TextBox).Text = "CANALT"
+                     Base027.Llamar(f, "CambiarArticuloManual")
+                     DirectCast(Base027.Ctl(f, "CoEstado"), ComboBox).SelectedIndex = 0
+                     Base027.Clic(Base027.Ctl(Base027.Ctl(f, "Visor1"), "BPeso"))
+                     Base027.Clic(Base027.Ctl(f, "BGrabar"))
+                     f.Close()
+                 End Sub
+        b.Dialogos.Acciones("FOpPesaje") = pesaje
+        b.Dialogos.Acciones("FRecepcionar") = Sub(f)
+                                                  Base027.Llamar(f, "FRecepcionar_Activated", f, EventArgs.Empty)
+                                                  DirectCast(Base027.Ctl(f, "RaNoHayPedidoPrevio"), RadioButton).Checked = True
+                                                  DirectCast(Base027.Ctl(f, "LOrigenTipoTercero"), Control).Text = "PRT"
+                                                  DirectCast(Base027.Ctl(f, "TOrigenTercero"), Control).Text = "PT1"
+                                                  Base027.Clic(Base027.Ctl(f, "BSiguiente"))
+                                                  DirectCast(Base027.Ctl(f, "TReferencia"), Control).Text = albaran
+                                                  Base027.Clic(Base027.Ctl(f, "BSiguiente"))
+                                              End Sub
+        StrTrazabilidad.StrT.Operaciones.Recepcion()
+        Base027.Pausa(500)
+        b.Dialogos.Respuesta = DialogResult.OK
+        Return b.Valor("SELECT MAX(E.ID) FROM ELEM_RECEPCION E JOIN TB_ALBC_CAB C ON C.COD_PEDIDO=E.CodPedidoCompra WHERE C.REF_TERCERO='" & albaran & "'")
+    End Function
+
+    ' An order of CT1 with one line of LOMOT, its header saved by FAlbVEditar's lines button.
+    Private Shared Function Pedido(b As Base027, Optional kgReal As Double = 0) As String
+        Dim f = b.Mostrar(New CalriRia.FAlbVEditar(b.ST.Core) With {._CodigoPedido = "", ._CodTercero = "CT1", ._CodCentro = "", ._TipoTercero = "CLT", ._EsPedido = True})
+        Base027.Llamar(f, "BLineas_Click", Base027.Ctl(f, "BLineas"), EventArgs.Empty)
+        Dim cod = f._CodigoPedido
+        f.Close()
+        b.ST.Core.Empresa.Docs.AlbV.GrabarLineaPedido(cod, CodArt:="LOMOT", UdsPedido:=1, KgsPedido:=12, Precio:=4, UdReal:=If(kgReal = 0, 0, 1), KgReal:=kgReal)
+        Return cod
+    End Function
+
+    <Fact>
+    Public Sub Trazabilidad_LaCajaExpedida_LlevaASuRecepcion()
+        Using b As New Base027
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 12.5")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & Path.Combine(Path.GetTempPath(), "traza-" & Guid.NewGuid.ToString("N")) & """")
+            Try
+                Datos(b)
+                Dim mp = Recepcion(b, "ALB-TZ")
+                Assert.True(mp <> "", String.Join(" / ", b.Dialogos.Vistos))
+                ' INICIAR:TRANSFORMACION:ENTRADA: the element enters cutting on lot 77001.
+                Dim ent = b.Mostrar(New StrTrazabilidad.FEntradaTransformacion)
+                DirectCast(Base027.Ctl(ent, "TLote"), TextBox).Text = "77001"
+                Assert.True(Base027.Llamar(ent, "Entrar", mp), String.Join(" / ", b.Dialogos.Vistos))
+                ' EXPEDICION:PESAJE on an order of CT1: one box of LOMOT of lot 77001, shipped.
+                Dim cod = Pedido(b)
+                b.Dialogos.Acciones("FOpPesaje") = Sub(p)
+                                                       DirectCast(Base027.Ctl(p, "TLote"), TextBox).Text = "77001"
+                                                       DirectCast(Base027.Ctl(p, "CoDestino"), ComboBox).SelectedIndex = 2
+                                                       DirectCast(Base027.Ctl(p, "LVArticulos"), ListView).Items(0).Selected = True
+                                                       Base027.Pausa(50)
+                                                       DirectCast(Base027.Ctl(p, "CoEstado"), ComboBox).SelectedIndex = 0
+                                                       Base027.Clic(Base027.Ctl(Base027.Ctl(p, "Visor1"), "BPeso"))
+                                                       Base027.Clic(Base027.Ctl(p, "BGrabar"))
+                                                       p.Close()
+                                                   End Sub
+                StrTrazabilidad.StrT.Datos.Produccion.ExpedicionPesaje(cod, True)
+                Dim caja = b.Valor("SELECT ID FROM ELEM_RECEPCION WHERE COD_PEDIDO_VENTA='" & cod & "'")
+                Assert.True(caja <> "", String.Join(" / ", b.Dialogos.Vistos))
+                ' FMain › Transformación › Seguimiento de la trazabilidad, the box's ID typed.
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                Base027.Clic(Base027.Ctl(m, "TrazabilidadMenuItem"))
+                Dim t = Base027.Abierto("FTrazabilidad")
+                DirectCast(Base027.Ctl(t, "TId"), TextBox).Text = caja
+                DirectCast(t, StrTrazabilidad.FListaDatos).Rellenar()
+                Dim filas = DirectCast(DirectCast(Base027.Ctl(t, "Grid"), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow)
+                Assert.Equal({caja, mp}.OrderBy(Function(x) x), filas.Select(Function(r) r("ID").ToString).OrderBy(Function(x) x))
+                Dim recibido = filas.Single(Function(r) r("ID").ToString = mp)
+                Assert.Equal("PT1|ALB-TZ", recibido("Proveedor") & "|" & recibido("Albaran"))
+                ' The box, already shipped, can't enter cutting.
+                b.Dialogos.Vistos.Clear()
+                Assert.False(Base027.Llamar(ent, "Entrar", caja))
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No puede entrar en transformación"))
+            Finally
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
+End Class
