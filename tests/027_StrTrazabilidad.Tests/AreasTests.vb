@@ -22,6 +22,7 @@ Public Class AreasTests
         b.Sql("DELETE FROM ELEM_RECEPCION WHERE COD_ARTICULO IN ('CANALT','LOMOT')")
         b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='CAMT'")
         b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('CAMT', 'Camara traza')")
+        b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_TERCERO='PT1'")
         b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC'")
         b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PA', 'EMP1', '01', '9999', 50, 0, 1)")
     End Sub
@@ -127,6 +128,142 @@ Public Class AreasTests
                 Assert.False(Base027.Llamar(ent, "Entrar", caja))
                 Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No puede entrar en transformación"))
             Finally
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Recepcion_ConLaEtiquetaDeRecepcionDefinida_SaleEnLaEtiquetadora()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "rec-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 8.5")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                Datos(b)
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='REC1'")
+                ' INICIAR:ETIQUETAS › Nuevo: REC1, a reception label, in 028's label window.
+                b.Dialogos.Acciones("FEtiquetas") = Sub(f)
+                                                        Base027.Clic(CerradorDialogos.Todos(f).First(Function(c) c.Text = "Nuevo"))
+                                                        f.Close()
+                                                    End Sub
+                b.Dialogos.Acciones("frmEtiqueta") = Sub(f)
+                                                         DirectCast(Base027.Ctl(f, "TCodigo"), Control).Text = "REC1"
+                                                         DirectCast(Base027.Ctl(f, "TNombre"), Control).Text = "Recepción"
+                                                         DirectCast(Base027.Ctl(f, "TContenido"), Control).Text = "^XA^FDREC {CodArticulo} {Id}^FS^XZ"
+                                                         DirectCast(Base027.Ctl(f, "ChRecepcion"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                                                         Base027.Llamar(f, "BBI_GrabarCerrar_ItemClick", Nothing, Nothing)
+                                                     End Sub
+                StrTrazabilidad.StrT.Etiquetas.PantallaLista(Nothing)
+                ' The reception weighing's default label (the parameter it reads).
+                Parametro(b, "EtiRecCodFormato", "REC1")
+                Dim id = Recepcion(b, "ALB-ET")
+                Base027.Pausa(500)
+                Dim etiquetas = If(Directory.Exists(carpeta), Directory.GetFiles(carpeta).Select(Function(a) File.ReadAllText(a)).ToArray(), {})
+                Assert.True(etiquetas.Contains("^XA^FDREC CANALT " & id & "^FS^XZ"), String.Join(" / ", etiquetas) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='EtiRecCodFormato'")
+                b.ST.Core.IniciarParametros = True
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
+    ' The jobs the default printer (CUPS-PDF) has completed.
+    Private Shared Function Trabajos() As Integer
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
+    <Fact>
+    Public Sub ExpedicionDirecta_AlCerrarConAlbVImprimirAlCerrar_ImprimeElAlbaran()
+        Using b As New Base027
+            Try
+                Datos(b)
+                ' The note's report (the customer on it) and its code, then the print on close, set as the program sets them.
+                Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+                For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+                    b.Sql("DELETE FROM " & t & " WHERE INFORME='ALBVT'")
+                Next
+                b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('ALBVT', 'Albarán', 'Ventas', 1, 0, 0, 1, 1, 'DX')")
+                b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('ALBVT', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'COD_PEDIDO,COD_TERCERO', '" & b.ST.Core.Empresa.Docs.TablaAlbVCab & "', 'COD_PEDIDO', 1)")
+                b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('ALBVT', 1, 1, 1, 'C', 'COD_TERCERO', 1, 0, 0, 0)")
+                Dim cod = Pedido(b, 12.5)
+                Parametro(b, "AlbVCodImpresion", "ALBVT")
+                Parametro(b, "AlbVImprimirAlCerrar", "1")
+                ' Expedición directa: saved, "¿Dejo el pedido cerrado?" Yes, Cierre total.
+                b.Dialogos.Acciones("XF_DocCerrar") = Sub(x) Base027.Clic(Base027.Ctl(x, "BCierreTotal"))
+                b.Dialogos.Acciones("FAlbVEditar") = Sub(e) Base027.Clic(Base027.Ctl(e, "TSB_Grabar"))
+                b.Dialogos.Respuesta = DialogResult.Yes
+                Dim antes = Trabajos()
+                b.ST.Core.Empresa.Docs.AlbV.WinPantallaEditarPedido(cod)
+                Dim fin = Now.AddSeconds(20)
+                Do While Trabajos() = antes AndAlso Now < fin
+                    Base027.Pausa(500)
+                Loop
+                Assert.True(Trabajos() = antes + 1, String.Join(" / ", b.Dialogos.Vistos))
+                Assert.NotEqual("", b.Valor("SELECT FECHA_CIERRE FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro IN ('AlbVCodImpresion','AlbVImprimirAlCerrar')")
+                b.ST.Core.IniciarParametros = True
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MatanzaPorcino_PartidaPlanificada_SePesaEnLaLinea()
+        Using b As New Base027
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 96.5")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & Path.Combine(Path.GetTempPath(), "matp-" & Guid.NewGuid.ToString("N")) & """")
+            Try
+                b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='GP1'")
+                b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('GP1', 'Granja Porcino', 'A')")
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='CANALP'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('CANALP', 'Canal porcino', 0)")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='PG1'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PRINCIPAL) VALUES ('PG1', 'Canal', '^XA^FD{Id}^FS^XZ', 1)")
+                b.Sql("DELETE FROM TB_MATANZA_PLANIF")
+                b.Sql("DELETE FROM " & b.ST.Core.Empresa.MatP.TablaMatanza & " WHERE COD_TERCERO='GP1'")
+                Parametro(b, "ArticulosMatanza", "CANALP")
+                ' MATANZA:PORCINO:PLANIFICACION › Nuevo: an unknown supplier is refused, then GP1's lot PP1 of 2 pigs.
+                b.Dialogos.Acciones("FMatanzaPorcinoPlanificacion") =
+                    Sub(p)
+                        b.Dialogos.Acciones("FMatanzaPorcinoRegistrarPartida") = Sub(r)
+                                                                                     Base027.Ctl(r, "TTercero").Text = "NOEXISTE"
+                                                                                     Base027.Clic(Base027.Ctl(r, "TSB_Aceptar"))
+                                                                                     Base027.Ctl(r, "TTercero").Text = "GP1"
+                                                                                     Base027.Ctl(r, "TUds").Text = "2"
+                                                                                     Base027.Ctl(r, "TPartida").Text = "PP1"
+                                                                                     Base027.Clic(Base027.Ctl(r, "TSB_Aceptar"))
+                                                                                 End Sub
+                        Base027.Clic(Base027.Ctl(p, "TSB_Nuevo"))
+                        p.Close()
+                    End Sub
+                StrTrazabilidad.ClMatanzaPorcino.MostrarPantallaPlanificacion(Nothing)
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("PROVEEDOR INCORRECTO"))
+                Assert.Equal("GP1|1|2|PP1", b.Valor("SELECT Proveedor || '|' || LINEA || '|' || N_UDS || '|' || partida FROM TB_MATANZA_PLANIF"))
+                ' MATANZA:PORCINO:CLASIFICACION: the lot comes up; a carcass of CANALP weighed on the scale.
+                Dim partida = ""
+                b.Dialogos.Acciones("FMatanzaPorcinoPesaje") = Sub(w)
+                                                                   partida = Base027.Ctl(w, "TPartida").Text
+                                                                   Dim etiqueta = DirectCast(Base027.Ctl(w, "CoEtiqueta"), ComboBox)
+                                                                   etiqueta.SelectedItem = etiqueta.Items.Cast(Of Object).First(Function(i) i.ToString.StartsWith("PG1"))
+                                                                   Dim basculas = DirectCast(Base027.Ctl(w, "CoBasculas"), ComboBox)
+                                                                   basculas.SelectedIndex = 0
+                                                                   Base027.Clic(Base027.Ctl(w, "BClasificacion"))
+                                                                   w.Close()
+                                                               End Sub
+                StrTrazabilidad.ClMatanzaPorcino.MostrarPantallaClasificacion()
+                Assert.Equal("PP1", partida)
+                Dim canal = b.Valor("SELECT COD_ARTICULO || '|' || PARTIDA || '|' || BRUTO FROM " & b.ST.Core.Empresa.MatP.TablaMatanza & " WHERE COD_TERCERO='GP1'")
+                Assert.True(canal = "CANALP|PP1|96.5", canal & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='ArticulosMatanza'")
+                b.ST.Core.IniciarParametros = True
                 Base027.Parar(bascula)
                 Base027.Parar(etiquetadora)
             End Try

@@ -445,7 +445,8 @@ Partial Public Class Datos
 
         Public Shared Function A_DataSet(textoXML As String) As DataSet
             Dim ds As New DataSet
-            If String.IsNullOrWhiteSpace(textoXML) Then Return ds
+            ' No text holds no data set: Nothing, as the callers test it.
+            If String.IsNullOrWhiteSpace(textoXML) Then Return Nothing
             Using sr As New IO.StringReader(textoXML)
                 ds.ReadXml(sr, XmlReadMode.Auto)
             End Using
@@ -455,7 +456,7 @@ Partial Public Class Datos
         ''' <summary>First table of the XML text, or Nothing when it holds none.</summary>
         Public Shared Function A_DataTable(textoXML As String) As DataTable
             Dim ds = A_DataSet(textoXML)
-            If ds.Tables.Count = 0 Then Return Nothing
+            If ds Is Nothing OrElse ds.Tables.Count = 0 Then Return Nothing
             Return ds.Tables(0)
         End Function
     End Class

@@ -295,7 +295,7 @@ Public Class FMatanzaPorcinoPesaje
             TPartida.Text = _DT_Partidas.Rows(_OrdenPartida).Item(2).ToString
             LUdsEvdebex.Text = _DT_Partidas.Rows(_OrdenPartida).Item(3).ToString
             LLinea.Text = _DT_Partidas.Rows(_OrdenPartida).Item(5).ToString
-            ChMaquila.Checked = _DT_Partidas.Rows(_OrdenPartida).Item("EsMaquila").A_Boolean_O
+            ChMaquila.Checked = A_Boolean_O(_DT_Partidas.Rows(_OrdenPartida).Item("EsMaquila"))
 
             ' The Multiguia column holds a serialized data set. When it is empty, the single guide
             ' and holding columns are used.
