@@ -94,6 +94,8 @@ Public Class AreasTests
                 Datos(b)
                 Dim mp = Recepcion(b, "ALB-TZ")
                 Assert.True(mp <> "", String.Join(" / ", b.Dialogos.Vistos))
+                ' No reception label set: the weighing asks for one and prints none.
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("¿Formato Eti?"))
                 ' INICIAR:TRANSFORMACION:ENTRADA: the element enters cutting on lot 77001.
                 Dim ent = b.Mostrar(New StrTrazabilidad.FEntradaTransformacion)
                 DirectCast(Base027.Ctl(ent, "TLote"), TextBox).Text = "77001"
@@ -192,21 +194,31 @@ Public Class AreasTests
                 b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('ALBVT', 'Albarán', 'Ventas', 1, 0, 0, 1, 1, 'DX')")
                 b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('ALBVT', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'COD_PEDIDO,COD_TERCERO', '" & b.ST.Core.Empresa.Docs.TablaAlbVCab & "', 'COD_PEDIDO', 1)")
                 b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('ALBVT', 1, 1, 1, 'C', 'COD_TERCERO', 1, 0, 0, 0)")
-                Dim cod = Pedido(b, 12.5)
-                Parametro(b, "AlbVCodImpresion", "ALBVT")
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='AlbVCodImpresion'")
                 Parametro(b, "AlbVImprimirAlCerrar", "1")
-                ' Expedición directa: saved, "¿Dejo el pedido cerrado?" Yes, Cierre total.
-                b.Dialogos.Acciones("XF_DocCerrar") = Sub(x) Base027.Clic(Base027.Ctl(x, "BCierreTotal"))
-                b.Dialogos.Acciones("FAlbVEditar") = Sub(e) Base027.Clic(Base027.Ctl(e, "TSB_Grabar"))
-                b.Dialogos.Respuesta = DialogResult.Yes
-                Dim antes = Trabajos()
-                b.ST.Core.Empresa.Docs.AlbV.WinPantallaEditarPedido(cod)
-                Dim fin = Now.AddSeconds(20)
-                Do While Trabajos() = antes AndAlso Now < fin
-                    Base027.Pausa(500)
-                Loop
-                Assert.True(Trabajos() = antes + 1, String.Join(" / ", b.Dialogos.Vistos))
-                Assert.NotEqual("", b.Valor("SELECT FECHA_CIERRE FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
+                ' Closed first while no report code is set (the close says so and prints nothing), then with it.
+                For Each codigo In {"", "ALBVT"}
+                    If codigo <> "" Then Parametro(b, "AlbVCodImpresion", codigo)
+                    Dim cod = Pedido(b, 12.5)
+                    ' Expedición directa: saved, "¿Dejo el pedido cerrado?" Yes, Cierre total.
+                    b.Dialogos.Acciones("XF_DocCerrar") = Sub(x) Base027.Clic(Base027.Ctl(x, "BCierreTotal"))
+                    b.Dialogos.Acciones("FAlbVEditar") = Sub(e) Base027.Clic(Base027.Ctl(e, "TSB_Grabar"))
+                    b.Dialogos.Respuesta = DialogResult.Yes
+                    b.Dialogos.Vistos.Clear()
+                    Dim antes = Trabajos()
+                    b.ST.Core.Empresa.Docs.AlbV.WinPantallaEditarPedido(cod)
+                    Assert.NotEqual("", b.Valor("SELECT FECHA_CIERRE FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
+                    If codigo = "" Then
+                        Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No se ha definido formato de impresión"))
+                        Assert.Equal(antes, Trabajos())
+                        Continue For
+                    End If
+                    Dim fin = Now.AddSeconds(20)
+                    Do While Trabajos() = antes AndAlso Now < fin
+                        Base027.Pausa(500)
+                    Loop
+                    Assert.True(Trabajos() = antes + 1, String.Join(" / ", b.Dialogos.Vistos))
+                Next
             Finally
                 b.Sql("DELETE FROM TB_CONFIG WHERE Parametro IN ('AlbVCodImpresion','AlbVImprimirAlCerrar')")
                 b.ST.Core.IniciarParametros = True
