@@ -145,7 +145,8 @@ Namespace SL
                     Else
                         Dim tiene = existentes.AsEnumerable.Select(Function(r) r(0).ToString).ToList
                         For Each c In t.Campos
-                            If tiene.Contains(c.Campo, StringComparer.OrdinalIgnoreCase) Then Continue For
+                            ' A name declared in brackets ([SQL]) stands in the table without them.
+                            If tiene.Contains(c.Campo.Trim("["c, "]"c), StringComparer.OrdinalIgnoreCase) Then Continue For
                             If Not db.EjecutarSinError("ALTER TABLE " & nombre & " ADD " & c.Definicion(False)) Then
                                 ok = False : log.Add("Error añadiendo el campo " & nombre & "." & c.Campo)
                             Else
