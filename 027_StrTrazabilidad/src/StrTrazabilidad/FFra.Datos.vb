@@ -32,6 +32,7 @@ Namespace StrTrazabilidad
                 _Editable = v("ESTADO") = "" OrElse v("ESTADO") = "P"
                 Dim lin As DataTable = _Sesion.Db.DataTable("SELECT NUM_LINEA,CODIGO,CONCEPTO,UD,KG,PRECIO_DIVISA,IMPORTE_BRUTO,BASE_EUR,P_IVA,ALBARAN FROM " & TablaLin & " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(CodFra) & " ORDER BY NUM_LINEA", Nothing, "Table", False)
                 If lin IsNot Nothing Then SW.Form.Control.LV.RellenaLV(LvLineas, lin)
+                TabControlPie_SelectedIndexChanged(TabControlPie, EventArgs.Empty)
                 Return True
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")

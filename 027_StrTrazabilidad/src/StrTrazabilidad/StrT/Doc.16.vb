@@ -72,6 +72,8 @@ Partial Public Class Doc
                         Dim TextoCampo As String = dr(Campo).ToString
                         If IsNumeric(TextoCampo) = True Then
                             Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Numero(CDbl(TextoCampo)), False)
+                        Else
+                            Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, TextoCampo, True)
                         End If
                     ElseIf TipoDB = SL.Datos.TiposBasicos.Date Then
                         If IsDate(dr(Campo)) Then
@@ -125,6 +127,8 @@ Partial Public Class Doc
                                 Dim TextoCampo As String = Filas(Campo).ToString
                                 If IsNumeric(TextoCampo) = True Then
                                     Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Numero(CDbl(TextoCampo)), False)
+                                Else
+                                    Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, TextoCampo, True)
                                 End If
                             ElseIf TipoDB = SL.Datos.TiposBasicos.Date Then
                                 If IsDate(Filas(Campo)) Then

@@ -1,0 +1,235 @@
+Imports SW.Util
+Imports StrTrazabilidad.StrT
+
+Namespace StrTrazabilidad
+
+    ' The menu items and boxes of FFrasLista that the first commit names and nothing joined: each
+    ' calls what Doc.Fra, Datos and the Core already hold for it, on the invoice in focus or the
+    ' selection.
+    Partial Class FFrasLista
+
+        Private Function TablaAlbaranes() As String
+            Return If(EsCompra, Doc.AlbC.Tabla("C", False) & " WHERE COD_FRA", _ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_FACTURA")
+        End Function
+
+        Private Function SeleccionEntreComillas() As String
+            Return String.Join(",", Array.ConvertAll(Seleccion(), Function(c) _Sesion.Db.SQL.PonComillas(c)))
+        End Function
+
+        Private Sub MenuActualDuplicar_Click(sender As Object, e As EventArgs) Handles MenuActualDuplicar.Click
+            Dim Cod As String = Actual()
+            If Cod <> "" AndAlso Doc.Fra.Duplicar(EsCompra, Cod) <> "" Then RehacerLista()
+        End Sub
+
+        ' The invoices of the selection go into the first one (same third party).
+        Private Sub AgruparFrasMenuItem_Click(sender As Object, e As EventArgs) Handles AgruparFrasMenuItem.Click
+            Dim S() As String = Seleccion()
+            If S.Length < 2 Then Exit Sub
+            For i As Integer = 1 To S.Length - 1
+                If Not Doc.Fra.Agrupar(EsCompra, S(0), S(i)) Then Exit For
+            Next
+            Doc.Fra.Calcular(EsCompra, S(0), True)
+            RehacerLista()
+        End Sub
+
+        Private Sub RegistrarCobroMenuItem_Click(sender As Object, e As EventArgs) Handles RegistrarCobroMenuItem.Click
+            Dim Cod As String = Actual()
+            If Cod <> "" AndAlso Doc.Fra.PantallaCobro(EsCompra, Cod, 0) Then RehacerLista()
+        End Sub
+
+        Private Sub ImprimirReciboMenu_Click(sender As Object, e As EventArgs) Handles ImprimirReciboMenu.Click
+            Dim Cod As String = Actual()
+            If Cod <> "" Then Doc.Fra.ImprimirReciboDX(EsCompra, Cod, New DrameZa.ControlImpresion.ConfiguracionImpresion)
+        End Sub
+
+        Private Sub ImprimirRecibosMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirRecibosMenuItem.Click
+            For Each Cod In Seleccion()
+                If Not Doc.Fra.ImprimirReciboDX(EsCompra, Cod, New DrameZa.ControlImpresion.ConfiguracionImpresion) Then Exit For
+            Next
+        End Sub
+
+        Private Sub SeleccionEnviarPorEmailMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionEnviarPorEmailMenuItem.Click
+            Dim S() As String = Seleccion()
+            If S.Length > 0 Then Doc.Fra.EnviarPorEmail(EsCompra, S)
+        End Sub
+
+        Private Sub SeleccionAsignarCuentas_Click(sender As Object, e As EventArgs) Handles SeleccionAsignarCuentas.Click
+            For Each Cod In Seleccion()
+                Doc.Fra.ColocarCuentas(TablaCab, TablaLin, Cod, EsCompra)
+            Next
+        End Sub
+
+        Private Sub ReasignarCodigosEstadisticosMenuItem_Click(sender As Object, e As EventArgs) Handles ReasignarCodigosEstadisticosMenuItem.Click
+            For Each Cod In Seleccion()
+                Doc.Fra.ColocarCodigosEstadisticos(Cod, TablaCab, TablaLin)
+            Next
+        End Sub
+
+        Private Sub ExportarFacturasMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarFacturasMenuItem.Click
+            For Each Cod In Seleccion()
+                If Not Doc.Fra.Exportar(EsCompra, Cod) Then Exit For
+            Next
+            RehacerLista()
+        End Sub
+
+        ' The export mark is FECHA_EXP (Doc.Fra.EstaExportada).
+        Private Sub QuitarMarcasDeExportadasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles QuitarMarcasDeExportadasToolStripMenuItem.Click
+            Dim S As String = SeleccionEntreComillas()
+            If S <> "" AndAlso MsgBox("¿Quitar las marcas de exportadas?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                _Sesion.Db.EjecutarSql("UPDATE " & TablaCab & " SET FECHA_EXP=NULL,USU_EXP=NULL WHERE COD_FACTURA IN (" & S & ")", False)
+                RehacerLista()
+            End If
+        End Sub
+
+        Private Sub CambiarValorDeCampoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarValorDeCampoToolStripMenuItem.Click
+            Dim Campo As String = ""
+            If StrInputBox("Campo cuyo valor desea cambiar", Campo, False, False, "", False, False, False, False) AndAlso
+               Datos.CambiarSeleccion(_StrGrid.Seleccion, TablaCab, Campo, "", True, "", "", "COD_FACTURA") > 0 Then RehacerLista()
+        End Sub
+
+        Private Sub AsignarAgenciaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AsignarAgenciaToolStripMenuItem.Click
+            Dim T As New TextBox
+            If Datos.Terceros.SeleccionarAgencia(T, False) <> "" AndAlso
+               Datos.CambiarSeleccion(_StrGrid.Seleccion, TablaCab, "AGENCIA", "Agencia", True, T.Text, "", "COD_FACTURA") > 0 Then RehacerLista()
+        End Sub
+
+        ' The same, on the invoice numbers typed (separated by ;).
+        Private Sub HerramientasAsignarAgenciaMenuItem_Click(sender As Object, e As EventArgs) Handles HerramientasAsignarAgenciaMenuItem.Click
+            Dim Cods As String = ""
+            Dim T As New TextBox
+            If Not StrInputBox("Números de factura (separados por ;)", Cods, False, False, "", False, False, False, False) OrElse Cods = "" Then Exit Sub
+            If Datos.Terceros.SeleccionarAgencia(T, False) = "" Then Exit Sub
+            _Sesion.Db.EjecutarSql("UPDATE " & TablaCab & " SET AGENCIA=" & _Sesion.Db.SQL.PonComillas(T.Text) & " WHERE 1=1" &
+                                   _Sesion.Db.SQL.DimeFiltroSucesivo("", "COD_FACTURA", Cods, False, False, ";"), False)
+            RehacerLista()
+        End Sub
+
+        Private Sub IntrTipEntAMenuItem_Click(sender As Object, e As EventArgs) Handles IntrTipEntAMenuItem.Click
+            If Datos.CambiarSeleccion(_StrGrid.Seleccion, TablaCab, "INTRA_CODENTA", "Código de tipo de entrega", True, "", "", "COD_FACTURA") > 0 Then RehacerLista()
+        End Sub
+
+        ' The selected sales invoices written one after another to the INVOIC file (GrabaFraEdi);
+        ' each written one gets its EDI date, which GrabaFraEdi asks about the next time.
+        Private Sub EdiMenuItem_Click(sender As Object, e As EventArgs) Handles EdiMenuItem.Click
+            Dim S() As String = Seleccion()
+            If S.Length = 0 Then Exit Sub
+            Dim Archivo As String = SW.Util.FormGuardarArchivo("Archivo INVOIC a generar", "Invoic.asc", "*.asc")
+            If Archivo = "" Then Exit Sub
+            Dim FLista As New SW.FListaMensajes
+            Dim FreeF As Integer = FreeFile()
+            FileOpen(FreeF, Archivo, OpenMode.Append)
+            Try
+                For Each Cod In S
+                    If GrabaFraEdi(Cod, FreeF, FLista) Then _Sesion.Db.EjecutarSql("UPDATE " & TablaCab & " SET EDI_FECHA=" & _Sesion.Db.SQL.A_Fecha(Now, True) & " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(Cod), False)
+                Next
+            Finally
+                FileClose(FreeF)
+            End Try
+            If FLista.TextoLineas() <> "" Then FLista.Show()
+        End Sub
+
+        Private Sub HerramientasImportarFrasMenu_Click(sender As Object, e As EventArgs) Handles HerramientasImportarFrasMenu.Click
+            Doc.Fra.Importar(EsCompra)
+            RehacerLista()
+        End Sub
+
+        Private Sub ContadoresToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContadoresToolStripMenuItem.Click
+            Datos.Contadores.Mostrar(If(EsCompra, "FC", "FV"))
+        End Sub
+
+        Private Sub OrigenDeDatosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OrigenDeDatosToolStripMenuItem.Click
+            DimeUltimaSQL(UltimaSql)
+        End Sub
+
+        Private Sub RiesgoTerceroMenuItem_Click(sender As Object, e As EventArgs) Handles RiesgoTerceroMenuItem.Click
+            Dim DR As DataRow = Nothing
+            If Datos.Grid.Actual(_StrGrid, DR) <> "" Then _ST.Core.Empresa.Clientes.ComprobarRiesgoCliente(DR("COD_TERCERO").ToString, True)
+        End Sub
+
+        Private Sub CreditoTerceroMenuItem_Click(sender As Object, e As EventArgs) Handles CreditoTerceroMenuItem.Click
+            Dim DR As DataRow = Nothing
+            If Datos.Grid.Actual(_StrGrid, DR) = "" Then Exit Sub
+            Dim F As New SW.FGrDatos
+            F.MostrarLista(_Sesion.Db, "SELECT * FROM TB_CREDITOS WHERE EMPRESA=" & _Sesion.Db.SQL.PonComillas(_ST.Core.Sistema.Empresa.Codigo) &
+                           " AND COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(DR("COD_TERCERO").ToString), "CREDITO Y CAUCIÓN", False, False, False, False, False, Nothing)
+        End Sub
+
+        Private Sub RecalcularRiestgoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecalcularRiestgoToolStripMenuItem.Click
+            _ST.Core.Empresa.Docs.FraV.FraVCalculaRiesgos()
+        End Sub
+
+        ' The delivery notes that make the selected invoices.
+        Private Sub VerAlbaranesMenuItem_Click(sender As Object, e As EventArgs) Handles VerAlbaranesMenuItem.Click, VerAlbaranesToolStripMenuItem.Click
+            Dim S As String = SeleccionEntreComillas()
+            If S = "" Then Exit Sub
+            Dim F As New SW.FGrDatos
+            F.MostrarLista(_Sesion.Db, "SELECT * FROM " & TablaAlbaranes() & " IN (" & S & ")", "Albaranes de las facturas", False, False, False, False, False, Nothing)
+        End Sub
+
+        ' The base of each listed invoice beside the sum of its delivery notes' bases (only those
+        ' that differ for DiferenciasAlbFra).
+        Private Sub ComparativoAlbFraMenuItem_Click(sender As Object, e As EventArgs) Handles ComparativoAlbFraMenuItem.Click, DiferenciasAlbFraMenuItem.Click
+            Dim Col As String = If(EsCompra, "COD_FRA", "COD_FACTURA")
+            Dim Sql As String = "SELECT F.COD_FACTURA,F.COD_TERCERO,F.RAZON_SOCIAL,F.BASE_DIV AS BASE_FRA,SUM(A.BASE_DIV) AS BASE_ALB" &
+                                " FROM " & TablaCab & " F JOIN " & TablaAlbaranes().Split(" "c)(0) & " A ON A." & Col & "=F.COD_FACTURA" &
+                                " WHERE F.COD_FACTURA IN (SELECT COD_FACTURA FROM (" & UltimaSql.Replace(" ORDER BY FECHA,COD_FACTURA", "") & ") Q)" &
+                                " GROUP BY F.COD_FACTURA,F.COD_TERCERO,F.RAZON_SOCIAL,F.BASE_DIV"
+            If sender Is DiferenciasAlbFraMenuItem Then Sql &= " HAVING ROUND(F.BASE_DIV-SUM(A.BASE_DIV),2)<>0"
+            Dim F As New SW.FGrDatos
+            F.MostrarLista(_Sesion.Db, Sql & " ORDER BY F.COD_FACTURA", "Albaranes y facturas", False, False, False, False, False, Nothing)
+        End Sub
+
+        Private Sub ExportarArchivoTextoMenu_Click(sender As Object, e As EventArgs) Handles ExportarArchivoTextoMenu.Click
+            Dim S As String = SeleccionEntreComillas()
+            If S <> "" Then ExportarAArchivoTexto(If(EsCompra, "FC", "FV"), "COD_FACTURA IN (" & S & ")", "", 0)
+        End Sub
+
+        Private Sub ListadosStrInformesMenuItem_Click(sender As Object, e As EventArgs) Handles ListadosStrInformesMenuItem.Click
+            _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme(If(EsCompra, "FC", "FV"), "COD_FACTURA IN (" & SeleccionEntreComillas() & ")", Nothing)
+        End Sub
+
+        Private Sub ExportarStrGeneradorArchivosMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarStrGeneradorArchivosMenuItem.Click
+            Dim Formato As String = _ST.Core.ParametroConfiguracion(If(EsCompra, "FraCFmtExportacion", "FraVFmtExportacion"))
+            If Not StrInputBox("Formato de exportacion:", Formato, False, False, "", False, False, False, False) Then Exit Sub
+            Dim GA As New StrGeneradorArchivos.ClGeneradorArchivos
+            GA.EjecutarPlantilla(_Sesion.Db, Formato, "COD_FACTURA IN (" & SeleccionEntreComillas() & ")", False, "", "", "", "")
+        End Sub
+
+        Private Sub ActualEditarNexus_Click(sender As Object, e As EventArgs) Handles ActualEditarNexus.Click
+            Dim Cod As String = Actual()
+            If Cod <> "" Then Doc.Fra.EditarCamposCabecera(Cod, EsCompra) : RehacerLista()
+        End Sub
+
+        ' The lines of the invoice in focus, in the lower grid of SplitC (shown from the start:
+        ' the item comes checked), and hidden when unchecked.
+        Private Sub VerLineasMenuItem_CheckedChanged(sender As Object, e As EventArgs) Handles VerLineasMenuItem.CheckedChanged, GridView1.FocusedRowChanged
+            If Not FormCargado Then Exit Sub
+            SplitC.Panel2Collapsed = Not VerLineasMenuItem.Checked
+            If Not VerLineasMenuItem.Checked Then Exit Sub
+            If _StrGridLin Is Nothing Then _StrGridLin = New DorraLor.XtraGridManager(GridLineas, _Sesion.Db, If(EsCompra, "StrT_FraCLin", "StrT_FraVLin"), "", "")
+            Dim Cod As String = Datos.Grid.Actual(_StrGrid, Nothing)
+            _StrGridLin.RellenaLista("SELECT * FROM " & TablaLin & " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(Cod) & " ORDER BY NUM_LINEA")
+            LNLineas.Text = Format(_StrGridLin.GridV.RowCount, "")
+        End Sub
+
+        Private Sub TSerie_TextChanged(sender As Object, e As EventArgs) Handles TSerie.TextChanged
+            RehacerLista()
+        End Sub
+
+        Private Sub TFormaPago_DoubleClick(sender As Object, e As EventArgs) Handles TFormaPago.DoubleClick
+            Datos.FormasPago.Seleccionar(TFormaPago)
+        End Sub
+
+        Private Sub TMedioPago_DoubleClick(sender As Object, e As EventArgs) Handles TMedioPago.DoubleClick
+            Datos.FormasPago.MediosPago.Seleccionar(TMedioPago)
+        End Sub
+
+        ' A number typed in "from" is also the "to" when that is empty.
+        Private Sub TNumero_0_Leave(sender As Object, e As EventArgs) Handles TNumero_0.Leave, TNumeroD_0.Leave
+            Dim Hasta As TextBox = If(sender Is TNumero_0, TNumero_1, TNumeroD_1)
+            If Hasta.Text = "" Then Hasta.Text = DirectCast(sender, TextBox).Text
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,144 @@
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' The menu items of the invoice list (FFrasLista, from FMain's Ventas › Facturas) and the buttons
+''' of the invoice screen (FFra) on sales invoices the program makes from closed delivery notes.
+''' </summary>
+Public Class FacturasMenusTests
+
+    ' Two closed notes of a customer (FacturacionTests' set-up), the first invoiced by the program,
+    ' and the list opened from FMain on that customer.
+    Private Shared Function Lista(b As Base027, cliente As String, ByRef albs As String(), ByRef fra As String) As Form
+        ' A list or invoice that an earlier test left open is not the one this test opens.
+        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is StrTrazabilidad.FFrasLista OrElse TypeOf x Is StrTrazabilidad.FFra).ToArray
+            f.Close()
+        Next
+        Dim m = b.Mostrar(New LorvaRa.FMain)
+        albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, cliente}), String())
+        fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
+        Assert.NotEqual("", fra)
+        Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
+        Dim l = Base027.Abierto("FFrasLista")
+        DirectCast(Base027.Ctl(l, "TTercero"), TextBox).Text = cliente
+        Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+        Return l
+    End Function
+
+    Private Shared Function Vista(l As Form) As GridView
+        Return DirectCast(Base027.Ctl(l, "GridView1"), GridView)
+    End Function
+
+    Private Shared Function Todas(l As Form) As GridView
+        Dim g = Vista(l)
+        g.SelectAll()
+        Return g
+    End Function
+
+    <Fact>
+    Public Sub DefinitivaProvisionalYRecalcular_DesdeElMenu()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = Lista(b, "CMEN", albs, fra)
+            Dim estado = Function() b.Valor("SELECT ESTADO FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'")
+            Todas(l)
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(l, "PasarDefinitivaMenuItem"))
+            Assert.Equal("D", estado())
+            ' Back to provisional asks for the administrator's code.
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='CodigoBorrado'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('CodigoBorrado', '4711', '*', '*', '*')")
+            b.Dialogos.Acciones("XF_Inputbox") = Sub(i)
+                                                     CerradorDialogos.Todos(i).OfType(Of TextBox).First.Text = "4711"
+                                                     If i.AcceptButton IsNot Nothing Then i.AcceptButton.PerformClick() Else i.DialogResult = DialogResult.OK
+                                                 End Sub
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "PasarProvisionalMenuItem"))
+            Base027.Pausa()
+            Assert.Equal("P", estado())
+            b.Sql("UPDATE TB_CABFACT SET TOTAL_DIV=0 WHERE COD_FACTURA='" & fra & "'")
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "RecalcularFacturasToolStripMenuItem"))
+            Assert.Equal("6.05", b.Valor("SELECT TOTAL_DIV FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DuplicarYAgrupar_DejanUnaFacturaConLasLineasDeAmbas()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = Lista(b, "CDUP", albs, fra)
+            Vista(l).FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "MenuActualDuplicar"))
+            Assert.True(2 = Vista(l).RowCount, String.Join(vbLf, b.Dialogos.Vistos))
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "AgruparFrasMenuItem"))
+            Assert.Equal(1, Vista(l).RowCount)
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='CDUP' AND L.CODIGO='AFAC'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RegistrarCobro_DesdeLaLista_DejaLaFacturaSinPendiente()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = Lista(b, "CCOB", albs, fra)
+            Assert.NotEqual("0", b.Valor("SELECT IMPORTE_PENDIENTE FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            b.Dialogos.Acciones("FFraCobro") = Sub(f)
+                                                   If CBool(Base027.Llamar(f, "Aceptar")) Then f.DialogResult = DialogResult.OK
+                                               End Sub
+            Vista(l).FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "RegistrarCobroMenuItem"))
+            Base027.Pausa()
+            Assert.Equal("0", b.Valor("SELECT IMPORTE_PENDIENTE FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VerLineasYBorrarSeleccion_LiberanLosAlbaranes()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = Lista(b, "CBOR", albs, fra)
+            Vista(l).FocusedRowHandle = 0
+            Base027.Pausa()
+            ' The item comes checked: one click hides the lines, the next shows those of the invoice.
+            Dim ver = Base027.Ctl(l, "VerLineasMenuItem")
+            Base027.Clic(ver)
+            Assert.True(DirectCast(Base027.Ctl(l, "SplitC"), SplitContainer).Panel2Collapsed)
+            Base027.Clic(ver)
+            Assert.False(DirectCast(Base027.Ctl(l, "SplitC"), SplitContainer).Panel2Collapsed)
+            Assert.Equal("2", DirectCast(Base027.Ctl(l, "LNLineas"), Label).Text)
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "SeleccionBorrarMenuItem"))
+            Assert.Equal(0, Vista(l).RowCount)
+            Assert.Equal("", b.Valor("SELECT COD_FACTURA FROM TB_PEDIDOS WHERE COD_PEDIDO='" & albs(0) & "'"))
+        End Using
+    End Sub
+
+    ' The invoice's own screen: F7 imports the customer's other closed note, and the foot shows
+    ' the VAT summary of both.
+    <Fact>
+    Public Sub FacturaImportaAlbaranYMuestraElPie()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = Lista(b, "CIMP", albs, fra)
+            Vista(l).FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
+            Dim f = Base027.Abierto("FFra")
+            b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                    Base027.Llamar(s, "Aceptar")
+                                                    s.DialogResult = DialogResult.OK
+                                                End Sub
+            Base027.Clic(Base027.Ctl(f, "BImpAlb"))
+            Base027.Pausa()
+            Assert.Equal(fra, b.Valor("SELECT COD_FACTURA FROM TB_PEDIDOS WHERE COD_PEDIDO='" & albs(1) & "'"))
+            Assert.Equal("12.1", b.Valor("SELECT TOTAL_DIV FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Assert.Equal(1, DirectCast(Base027.Ctl(f, "LVResumen"), ListView).Items.Count)
+            Dim ch = DirectCast(Base027.Ctl(f, "ChRectificativa"), CheckBox)
+            ch.Checked = True
+            Assert.True(DirectCast(Base027.Ctl(f, "TRectifica"), TextBox).Visible)
+        End Using
+    End Sub
+
+End Class
