@@ -84,13 +84,17 @@ Public Class FacturasMenusTests
             Dim albs() As String = Nothing, fra = ""
             Dim l = Lista(b, "CCOB", albs, fra)
             Assert.NotEqual("0", b.Valor("SELECT IMPORTE_PENDIENTE FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            ' Two payments the same day (3 and the rest): the second takes the next payment code.
             b.Dialogos.Acciones("FFraCobro") = Sub(f)
+                                                   DirectCast(Base027.Ctl(f, "TImporte"), TextBox).Text = "3"
+                                                   Assert.False(CBool(Base027.Llamar(f, "Aceptar")))
                                                    If CBool(Base027.Llamar(f, "Aceptar")) Then f.DialogResult = DialogResult.OK
                                                End Sub
             Vista(l).FocusedRowHandle = 0
             Base027.Clic(Base027.Ctl(l, "RegistrarCobroMenuItem"))
             Base027.Pausa()
             Assert.Equal("0", b.Valor("SELECT IMPORTE_PENDIENTE FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Assert.Equal("2", b.Valor("SELECT COUNT(DISTINCT ID_COBRO) FROM TB_COBROS WHERE COD_FACTURA='" & fra & "'"))
         End Using
     End Sub
 
