@@ -12,6 +12,11 @@ Namespace StrTrazabilidad
             Return If(EsCompra, Doc.AlbC.Tabla("C", False) & " WHERE COD_FRA", _ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_FACTURA")
         End Function
 
+        ' The invoices of the list as filtered (the "Filtro actual" menu).
+        Private Function FiltroActual() As String
+            Return "COD_FACTURA IN (SELECT COD_FACTURA FROM (" & UltimaSql.Replace(" ORDER BY FECHA,COD_FACTURA", "") & ") Q)"
+        End Function
+
         Private Function SeleccionEntreComillas() As String
             Return String.Join(",", Array.ConvertAll(Seleccion(), Function(c) _Sesion.Db.SQL.PonComillas(c)))
         End Function
@@ -158,41 +163,44 @@ Namespace StrTrazabilidad
             _ST.Core.Empresa.Docs.FraV.FraVCalculaRiesgos()
         End Sub
 
-        ' The delivery notes that make the selected invoices.
+        ' The delivery notes that make the invoice in focus, or those of the list.
         Private Sub VerAlbaranesMenuItem_Click(sender As Object, e As EventArgs) Handles VerAlbaranesMenuItem.Click, VerAlbaranesToolStripMenuItem.Click
-            Dim S As String = SeleccionEntreComillas()
-            If S = "" Then Exit Sub
+            Dim W As String = FiltroActual()
+            If sender Is VerAlbaranesToolStripMenuItem Then
+                Dim Cod As String = Actual()
+                If Cod = "" Then Exit Sub
+                W = "COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(Cod)
+            End If
             Dim F As New SW.FGrDatos
-            F.MostrarLista(_Sesion.Db, "SELECT * FROM " & TablaAlbaranes() & " IN (" & S & ")", "Albaranes de las facturas", False, False, False, False, False, Nothing)
+            F.MostrarLista(_Sesion.Db, "SELECT * FROM " & TablaAlbaranes() & " IN (SELECT COD_FACTURA FROM " & TablaCab & " WHERE " & W & ")", "Albaranes de las facturas", False, False, False, False, False, Nothing)
         End Sub
 
         ' The base of each listed invoice beside the sum of its delivery notes' bases (only those
         ' that differ for DiferenciasAlbFra).
         Private Sub ComparativoAlbFraMenuItem_Click(sender As Object, e As EventArgs) Handles ComparativoAlbFraMenuItem.Click, DiferenciasAlbFraMenuItem.Click
             Dim Col As String = If(EsCompra, "COD_FRA", "COD_FACTURA")
-            Dim Sql As String = "SELECT F.COD_FACTURA,F.COD_TERCERO,F.RAZON_SOCIAL,F.BASE_DIV AS BASE_FRA,SUM(A.BASE_DIV) AS BASE_ALB" &
+            Dim Sql As String = "SELECT F.COD_FACTURA,F.COD_TERCERO,F.RAZON_SOCIAL,F.BASE_EUR AS BASE_FRA,SUM(A.BASE_EUR) AS BASE_ALB" &
                                 " FROM " & TablaCab & " F JOIN " & TablaAlbaranes().Split(" "c)(0) & " A ON A." & Col & "=F.COD_FACTURA" &
-                                " WHERE F.COD_FACTURA IN (SELECT COD_FACTURA FROM (" & UltimaSql.Replace(" ORDER BY FECHA,COD_FACTURA", "") & ") Q)" &
-                                " GROUP BY F.COD_FACTURA,F.COD_TERCERO,F.RAZON_SOCIAL,F.BASE_DIV"
-            If sender Is DiferenciasAlbFraMenuItem Then Sql &= " HAVING ROUND(F.BASE_DIV-SUM(A.BASE_DIV),2)<>0"
+                                " WHERE F." & FiltroActual() &
+                                " GROUP BY F.COD_FACTURA,F.COD_TERCERO,F.RAZON_SOCIAL,F.BASE_EUR"
+            If sender Is DiferenciasAlbFraMenuItem Then Sql &= " HAVING ROUND(F.BASE_EUR-SUM(A.BASE_EUR),2)<>0"
             Dim F As New SW.FGrDatos
             F.MostrarLista(_Sesion.Db, Sql & " ORDER BY F.COD_FACTURA", "Albaranes y facturas", False, False, False, False, False, Nothing)
         End Sub
 
         Private Sub ExportarArchivoTextoMenu_Click(sender As Object, e As EventArgs) Handles ExportarArchivoTextoMenu.Click
-            Dim S As String = SeleccionEntreComillas()
-            If S <> "" Then ExportarAArchivoTexto(If(EsCompra, "FC", "FV"), "COD_FACTURA IN (" & S & ")", "", 0)
+            ExportarAArchivoTexto(If(EsCompra, "FC", "FV"), FiltroActual(), "", 0)
         End Sub
 
         Private Sub ListadosStrInformesMenuItem_Click(sender As Object, e As EventArgs) Handles ListadosStrInformesMenuItem.Click
-            _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme(If(EsCompra, "FC", "FV"), "COD_FACTURA IN (" & SeleccionEntreComillas() & ")", Nothing)
+            _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme(If(EsCompra, "FC", "FV"), FiltroActual(), Nothing)
         End Sub
 
         Private Sub ExportarStrGeneradorArchivosMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarStrGeneradorArchivosMenuItem.Click
             Dim Formato As String = _ST.Core.ParametroConfiguracion(If(EsCompra, "FraCFmtExportacion", "FraVFmtExportacion"))
             If Not StrInputBox("Formato de exportacion:", Formato, False, False, "", False, False, False, False) Then Exit Sub
             Dim GA As New StrGeneradorArchivos.ClGeneradorArchivos
-            GA.EjecutarPlantilla(_Sesion.Db, Formato, "COD_FACTURA IN (" & SeleccionEntreComillas() & ")", False, "", "", "", "")
+            GA.EjecutarPlantilla(_Sesion.Db, Formato, FiltroActual(), False, "", "", "", "")
         End Sub
 
         Private Sub ActualEditarNexus_Click(sender As Object, e As EventArgs) Handles ActualEditarNexus.Click
