@@ -69,7 +69,7 @@ Public Class FacturasMenusTests
             Dim l = Lista(b, "CDUP", albs, fra)
             Vista(l).FocusedRowHandle = 0
             Base027.Clic(Base027.Ctl(l, "MenuActualDuplicar"))
-            Assert.True(2 = Vista(l).RowCount, String.Join(vbLf, b.Dialogos.Vistos))
+            Assert.Equal(2, Vista(l).RowCount)
             b.Dialogos.Respuesta = DialogResult.Yes
             Todas(l)
             Base027.Clic(Base027.Ctl(l, "AgruparFrasMenuItem"))
@@ -120,8 +120,8 @@ Public Class FacturasMenusTests
         End Using
     End Sub
 
-    ' The invoice's own screen: F7 imports the customer's other closed note, and the foot shows
-    ' the VAT summary of both.
+    ' The invoice's own screen: F7 imports the customer's other closed note, the foot shows the
+    ' VAT summary of both, the line details open, and Quitar albarán takes the note out again.
     <Fact>
     Public Sub FacturaImportaAlbaranYMuestraElPie()
         Using b As New Base027
@@ -139,6 +139,18 @@ Public Class FacturasMenusTests
             Assert.Equal(fra, b.Valor("SELECT COD_FACTURA FROM TB_PEDIDOS WHERE COD_PEDIDO='" & albs(1) & "'"))
             Assert.Equal("12.1", b.Valor("SELECT TOTAL_DIV FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             Assert.Equal(1, DirectCast(Base027.Ctl(f, "LVResumen"), ListView).Items.Count)
+            Base027.Clic(Base027.Ctl(f, "BDetalles"))
+            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("no such"))
+            ' Quitar albarán on a line of the second note (F4, Líneas page) gives it back.
+            Base027.Clic(Base027.Ctl(f, "BLineas"))
+            DirectCast(Base027.Ctl(f, "XtraTabC"), DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(Base027.Ctl(f, "XtraTabPageLineas"), DevExpress.XtraTab.XtraTabPage)
+            Base027.Pausa()
+            Dim lv = DirectCast(Base027.Ctl(f, "LvLineas"), ListView)
+            lv.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems.Count > 9 AndAlso i.SubItems(9).Text = albs(1)).Selected = True
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(f, "BQuitarAlbaran"))
+            Assert.Equal("", b.Valor("SELECT COD_FACTURA FROM TB_PEDIDOS WHERE COD_PEDIDO='" & albs(1) & "'"))
+            Assert.Equal("6.05", b.Valor("SELECT TOTAL_DIV FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             Dim ch = DirectCast(Base027.Ctl(f, "ChRectificativa"), CheckBox)
             ch.Checked = True
             Assert.True(DirectCast(Base027.Ctl(f, "TRectifica"), TextBox).Visible)

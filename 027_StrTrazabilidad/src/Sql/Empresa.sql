@@ -4817,6 +4817,33 @@ CREATE TABLE TB_RESFACTC (
     TipoLiq varchar(100)
 );
 
+-- The details of an invoice line (Doc.Fra.GrabarDetallesLinea), sales and purchases.
+CREATE TABLE TB_FACT_OBS (
+    COD_FACTURA varchar(20),
+    NUM_LINEA int,
+    LINEA int,
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100),
+    UDS decimal(18,4),
+    KGS decimal(18,4),
+    TIPO_PRECIO int,
+    PRECIO decimal(18,4),
+    IMPORTE decimal(18,4)
+);
+
+CREATE TABLE TB_FACTC_OBS (
+    COD_FACTURA varchar(20),
+    NUM_LINEA int,
+    LINEA int,
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100),
+    UDS decimal(18,4),
+    KGS decimal(18,4),
+    TIPO_PRECIO int,
+    PRECIO decimal(18,4),
+    IMPORTE decimal(18,4)
+);
+
 -- The due dates (instalments) of the sales and purchase invoices (Doc.Fra: Vencimientos, Calcular,
 -- ActualizarCobrosPtes; FFraVencimiento).
 CREATE TABLE TB_FRAV_VENC (

@@ -22,6 +22,21 @@ Namespace StrTrazabilidad
             Recalcular()
         End Sub
 
+        ' The delivery note of the line in focus taken out of the invoice: its lines go, and the
+        ' note is free to be invoiced again (as deleting the invoice frees its notes).
+        Private Sub BQuitarAlbaran_Click(sender As Object, e As EventArgs) Handles BQuitarAlbaran.Click
+            If LvLineas.SelectedItems.Count = 0 OrElse Equals(LvLineas.SelectedItems(0).Tag, "TOTAL") Then Exit Sub
+            Dim Alb As String = LvLineas.SelectedItems(0).SubItems(9).Text
+            If Alb = "" OrElse MsgBox("¿Quitar el albarán " & Alb & " de la factura?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+            _Sesion.Db.EjecutarSqlParametros("DELETE FROM " & TablaLin & " WHERE COD_FACTURA={0} AND ALBARAN={1}", {CodFra, Alb})
+            If EsCompra Then
+                _Sesion.Db.EjecutarSqlParametros("UPDATE " & StrT.Doc.AlbC.Tabla("C", False) & " SET COD_FRA=NULL,ESTADO='C' WHERE COD_PEDIDO={0}", {Alb})
+            Else
+                _Sesion.Db.EjecutarSqlParametros("UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVCab & " SET COD_FACTURA=NULL WHERE COD_PEDIDO={0}", {Alb})
+            End If
+            Recalcular()
+        End Sub
+
         Private Sub EditarCabeceraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarCabeceraToolStripMenuItem.Click
             If CodFra = "" Then Exit Sub
             StrT.Doc.Fra.EditarCamposCabecera(CodFra, EsCompra)

@@ -79,11 +79,12 @@ Namespace StrTrazabilidad
 
         ' The export mark is FECHA_EXP (Doc.Fra.EstaExportada).
         Private Sub QuitarMarcasDeExportadasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles QuitarMarcasDeExportadasToolStripMenuItem.Click
-            Dim S As String = SeleccionEntreComillas()
-            If S <> "" AndAlso MsgBox("¿Quitar las marcas de exportadas?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                _Sesion.Db.EjecutarSql("UPDATE " & TablaCab & " SET FECHA_EXP=NULL,USU_EXP=NULL WHERE COD_FACTURA IN (" & S & ")", False)
-                RehacerLista()
-            End If
+            Dim S() As String = Seleccion()
+            If S.Length = 0 OrElse MsgBox("¿Quitar las marcas de exportadas?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+            For Each Cod In S
+                _Sesion.Db.EjecutarSqlParametros("UPDATE " & TablaCab & " SET FECHA_EXP=NULL,USU_EXP=NULL WHERE COD_FACTURA={0}", {Cod})
+            Next
+            RehacerLista()
         End Sub
 
         Private Sub CambiarValorDeCampoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarValorDeCampoToolStripMenuItem.Click
@@ -104,8 +105,7 @@ Namespace StrTrazabilidad
             Dim T As New TextBox
             If Not StrInputBox("Números de factura (separados por ;)", Cods, False, False, "", False, False, False, False) OrElse Cods = "" Then Exit Sub
             If Datos.Terceros.SeleccionarAgencia(T, False) = "" Then Exit Sub
-            _Sesion.Db.EjecutarSql("UPDATE " & TablaCab & " SET AGENCIA=" & _Sesion.Db.SQL.PonComillas(T.Text) & " WHERE 1=1" &
-                                   _Sesion.Db.SQL.DimeFiltroSucesivo("", "COD_FACTURA", Cods, False, False, ";"), False)
+            _Sesion.Db.EjecutarSqlParametros("UPDATE " & TablaCab & " SET AGENCIA={0} WHERE 1=1" & _Sesion.Db.SQL.DimeFiltroSucesivo("", "COD_FACTURA", Cods, False, False, ";"), {T.Text})
             RehacerLista()
         End Sub
 
@@ -125,7 +125,7 @@ Namespace StrTrazabilidad
             FileOpen(FreeF, Archivo, OpenMode.Append)
             Try
                 For Each Cod In S
-                    If GrabaFraEdi(Cod, FreeF, FLista) Then _Sesion.Db.EjecutarSql("UPDATE " & TablaCab & " SET EDI_FECHA=" & _Sesion.Db.SQL.A_Fecha(Now, True) & " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(Cod), False)
+                    If GrabaFraEdi(Cod, FreeF, FLista) Then _Sesion.Db.EjecutarSqlParametros("UPDATE " & TablaCab & " SET EDI_FECHA={0} WHERE COD_FACTURA={1}", {Now, Cod})
                 Next
             Finally
                 FileClose(FreeF)
