@@ -121,7 +121,7 @@ Public Class FacturasMenusTests
     End Sub
 
     ' The invoice's own screen: F7 imports the customer's other closed note, the foot shows the
-    ' VAT summary of both, the line details open, and Quitar albarán takes the note out again.
+    ' VAT summary of both, the line details and the header editor open, and Quitar albarán takes the note out again.
     <Fact>
     Public Sub FacturaImportaAlbaranYMuestraElPie()
         Using b As New Base027
@@ -140,6 +140,7 @@ Public Class FacturasMenusTests
             Assert.Equal("12.1", b.Valor("SELECT TOTAL_DIV FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             Assert.Equal(1, DirectCast(Base027.Ctl(f, "LVResumen"), ListView).Items.Count)
             Base027.Clic(Base027.Ctl(f, "BDetalles"))
+            Base027.Clic(Base027.Ctl(f, "EditarCabeceraToolStripMenuItem"))
             Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("no such"))
             ' Quitar albarán on a line of the second note (F4, Líneas page) gives it back.
             Base027.Clic(Base027.Ctl(f, "BLineas"))

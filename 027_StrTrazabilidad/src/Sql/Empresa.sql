@@ -2798,7 +2798,12 @@ CREATE TABLE TB_CABFACT (
     IRPF_EUR decimal(18,4),
     BASE_IRPF_DIV decimal(18,4),
     -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
-    N_IMPRESA int
+    N_IMPRESA int,
+    -- What the invoice screen saves and its header editor shows (FFra, Doc.Fra.EditarCamposCabecera).
+    REF_FACTURA varchar(50),
+    OBS_CAB text,
+    OBS_PIE text,
+    OBS_CONSIGNATARIO text
 );
 
 CREATE TABLE TB_CABFACTC (
@@ -2896,7 +2901,12 @@ CREATE TABLE TB_CABFACTC (
     TOTAL_EUR decimal(18,4),
     BASE_IRPF_DIV decimal(18,4),
     -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
-    N_IMPRESA int
+    N_IMPRESA int,
+    -- What the invoice screen saves and its header editor shows (FFra, Doc.Fra.EditarCamposCabecera).
+    REF_FACTURA varchar(50),
+    OBS_CAB text,
+    OBS_PIE text,
+    OBS_CONSIGNATARIO text
 );
 
 CREATE TABLE TB_CABLIQ (
