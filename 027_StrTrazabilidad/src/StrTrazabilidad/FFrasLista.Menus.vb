@@ -118,7 +118,7 @@ Namespace StrTrazabilidad
         Private Sub EdiMenuItem_Click(sender As Object, e As EventArgs) Handles EdiMenuItem.Click
             Dim S() As String = Seleccion()
             If S.Length = 0 Then Exit Sub
-            Dim Archivo As String = SW.Util.FormGuardarArchivo("Archivo INVOIC a generar", "Invoic.asc", "*.asc")
+            Dim Archivo As String = SW.Util.FormGuardarArchivo("Archivo INVOIC a generar", "Invoic.asc", "Archivos INVOIC|*.asc")
             If Archivo = "" Then Exit Sub
             Dim FLista As New SW.FListaMensajes
             Dim FreeF As Integer = FreeFile()
@@ -139,7 +139,7 @@ Namespace StrTrazabilidad
         End Sub
 
         Private Sub ContadoresToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContadoresToolStripMenuItem.Click
-            Datos.Contadores.Mostrar(If(EsCompra, "FC", "FV"))
+            Datos.Contadores.Mostrar(If(EsCompra, "FPC;FDC", "FPV;FD"))
         End Sub
 
         Private Sub OrigenDeDatosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OrigenDeDatosToolStripMenuItem.Click
