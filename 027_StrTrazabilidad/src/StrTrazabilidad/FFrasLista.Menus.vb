@@ -224,6 +224,14 @@ Namespace StrTrazabilidad
             RehacerLista()
         End Sub
 
+        Private Sub TSerie_DoubleClick(sender As Object, e As EventArgs) Handles TSerie.DoubleClick
+            Doc.SeleccionarSerie(If(EsCompra, "FPC", "FPV"), TSerie)
+        End Sub
+
+        Private Sub TDelegacion_DoubleClick(sender As Object, e As EventArgs) Handles TDelegacion.DoubleClick
+            _ST.Core.Empresa.Delegaciones.Seleccionar(False, TDelegacion)
+        End Sub
+
         Private Sub TFormaPago_DoubleClick(sender As Object, e As EventArgs) Handles TFormaPago.DoubleClick
             Datos.FormasPago.Seleccionar(TFormaPago)
         End Sub
