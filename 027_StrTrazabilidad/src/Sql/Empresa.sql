@@ -2917,7 +2917,12 @@ CREATE TABLE TB_CABFACT (
     IRPF_EUR decimal(18,4),
     BASE_IRPF_DIV decimal(18,4),
     -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
-    N_IMPRESA int
+    N_IMPRESA int,
+    -- What the invoice screen saves and its header editor shows (FFra, Doc.Fra.EditarCamposCabecera).
+    REF_FACTURA varchar(50),
+    OBS_CAB text,
+    OBS_PIE text,
+    OBS_CONSIGNATARIO text
 );
 
 CREATE TABLE TB_CABFACTC (
@@ -3015,7 +3020,12 @@ CREATE TABLE TB_CABFACTC (
     TOTAL_EUR decimal(18,4),
     BASE_IRPF_DIV decimal(18,4),
     -- What the invoice code reads and writes (totals, lines, VAT summary, prints).
-    N_IMPRESA int
+    N_IMPRESA int,
+    -- What the invoice screen saves and its header editor shows (FFra, Doc.Fra.EditarCamposCabecera).
+    REF_FACTURA varchar(50),
+    OBS_CAB text,
+    OBS_PIE text,
+    OBS_CONSIGNATARIO text
 );
 
 CREATE TABLE TB_CABLIQ (
@@ -3298,7 +3308,7 @@ CREATE TABLE TB_CLASIFICACION (
 
 CREATE TABLE TB_COBROS (
     COD_FACTURA varchar(20),
-    ID_COBRO int,
+    ID_COBRO varchar(20),
     Empresa varchar(20),
     DELEGACION varchar(10),
     Fecha datetime,
@@ -4424,7 +4434,7 @@ CREATE TABLE TB_MOVIMIENTOS_CAJA (
     Importe decimal(18,4),
     CONCEPTO varchar(100),
     Referencia varchar(50),
-    ID_COBRO int,
+    ID_COBRO varchar(20),
     Usuario varchar(20),
     COD_CAJA varchar(20)
 );
@@ -4936,6 +4946,33 @@ CREATE TABLE TB_RESFACTC (
     TOTAL_EUR decimal(18,4),
     TOTAL_PTS decimal(18,4),
     TipoLiq varchar(100)
+);
+
+-- The details of an invoice line (Doc.Fra.GrabarDetallesLinea), sales and purchases.
+CREATE TABLE TB_FACT_OBS (
+    COD_FACTURA varchar(20),
+    NUM_LINEA int,
+    LINEA int,
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100),
+    UDS decimal(18,4),
+    KGS decimal(18,4),
+    TIPO_PRECIO int,
+    PRECIO decimal(18,4),
+    IMPORTE decimal(18,4)
+);
+
+CREATE TABLE TB_FACTC_OBS (
+    COD_FACTURA varchar(20),
+    NUM_LINEA int,
+    LINEA int,
+    CODIGO varchar(20),
+    DESCRIPCION varchar(100),
+    UDS decimal(18,4),
+    KGS decimal(18,4),
+    TIPO_PRECIO int,
+    PRECIO decimal(18,4),
+    IMPORTE decimal(18,4)
 );
 
 -- The due dates (instalments) of the sales and purchase invoices (Doc.Fra: Vencimientos, Calcular,
