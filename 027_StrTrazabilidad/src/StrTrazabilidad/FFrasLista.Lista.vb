@@ -134,11 +134,6 @@ Namespace StrTrazabilidad
             RehacerLista()
         End Sub
 
-        Private Sub RegistrarCobroMenuItem_Click(sender As Object, e As EventArgs) Handles RegistrarCobroMenuItem.Click
-            Dim Cod As String = Actual()
-            If Cod <> "" AndAlso Doc.Fra.PantallaCobro(EsCompra, Cod, 0) Then RehacerLista()
-        End Sub
-
         Private Sub TSB_Imprimir_Click(sender As Object, e As EventArgs) Handles TSB_Imprimir.Click, ImprimirFacturaToolStripMenuItem.Click
             Dim Cod As String = Actual()
             If Cod <> "" Then Doc.Fra.Imprimir(EsCompra, Cod, False)
