@@ -124,7 +124,8 @@ Namespace SL
             ''' written as given (an SQL literal; empty gives NULL).
             ''' </summary>
             Public Function ColocarCampoINSERT(sql As String, campo As String, valor As String, Optional ponerComillas As Boolean = True) As String
-                Dim v As String = If(ponerComillas, PonComillas(valor), If(String.IsNullOrWhiteSpace(valor), "NULL", valor))
+                ' A date that A_Fecha made is already a SQL literal (callers pass it with the default).
+                Dim v As String = If(ponerComillas AndAlso Not (valor IsNot Nothing AndAlso valor.StartsWith("CONVERT(DATETIME,")), PonComillas(valor), If(String.IsNullOrWhiteSpace(valor), "NULL", valor))
                 Dim a As Integer = sql.IndexOf("("c)
                 Dim b As Integer = sql.IndexOf(")"c, a + 1)
                 Dim c As Integer = sql.LastIndexOf(")"c)
