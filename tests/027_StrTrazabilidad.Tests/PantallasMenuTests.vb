@@ -28,7 +28,7 @@ Public Class PantallasMenuTests
         If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
     End Sub
 
-    Private Shared Function Filas(f As Form) As Integer
+    Private Shared Function FilasDe(f As Form) As Integer
         Return CerradorDialogos.Todos(f).OfType(Of DataGridView).First.Rows.Count
     End Function
 
@@ -57,7 +57,7 @@ Public Class PantallasMenuTests
                                                  End Sub
             Pulsar(eq, "Nuevo")
             Assert.Equal("B200", b.Valor("SELECT CODIGO_FIN FROM TB_EQUIVALENCIAS_LIN WHERE EQUIVALENCIA='EQ9' AND CODIGO_INI='A100'"))
-            Assert.Equal(1, Filas(eq))
+            Assert.Equal(1, FilasDe(eq))
 
             Base027.Clic(Base027.Ctl(m, "EscandallosTeoricosMenuItem"))
             Dim et = Base027.Abierto("FEscandalloTeorico")
@@ -85,7 +85,7 @@ Public Class PantallasMenuTests
             b.Dialogos.Acciones("FTercerosMatanza") = Sub(w)
                                                           b.Dialogos.Acciones("FEdRegistro") = Registro("COD_TERCERO=T930", "PORC_RENDIMIENTO=58")
                                                           Pulsar(w, "Nuevo")
-                                                          Assert.Equal(1, Filas(w))
+                                                          Assert.Equal(1, FilasDe(w))
                                                           w.Close()
                                                       End Sub
             Base027.Clic(Base027.Ctl(l, "ActualDatosLiqMatanza"))
@@ -150,7 +150,7 @@ Public Class PantallasMenuTests
             b.Dialogos.Respuesta = DialogResult.Yes
             b.Dialogos.Acciones("FAlbVHojaControlTte") = Sub(w)
                                                              hoja = CInt(Base027.Ctl(w, "z_Id"))
-                                                             enHoja = Filas(w)
+                                                             enHoja = FilasDe(w)
                                                              w.Close()
                                                          End Sub
             Base027.Clic(Base027.Ctl(l, "SeleccionGenerarDocControlTte"))
@@ -165,7 +165,7 @@ Public Class PantallasMenuTests
 
             Dim lista As Integer = 0
             b.Dialogos.Acciones("FAlbVHojaControlTteLista") = Sub(w)
-                                                                  lista = Filas(w)
+                                                                  lista = FilasDe(w)
                                                                   w.Close()
                                                               End Sub
             Base027.Clic(Base027.Ctl(m, "HojasDeControlDeTransporteToolStripMenuItem"))
@@ -349,9 +349,9 @@ Public Class PantallasMenuTests
             EnVentana(b, "FArticulosLista", Sub(l)
                                                 Base027.Llamar(l, "FArticulosLista_Activated", l, EventArgs.Empty)
                                                 b.Dialogos.Acciones("XF_Tareas") = Sub(w)
-                                                                                       cuenta(0) = Filas(w)
+                                                                                       cuenta(0) = FilasDe(w)
                                                                                        CerradorDialogos.Todos(w).OfType(Of CheckBox).First.Checked = False
-                                                                                       cuenta(1) = Filas(w)
+                                                                                       cuenta(1) = FilasDe(w)
                                                                                        Pulsar(w, "Ejecutar pendientes")
                                                                                        w.Close()
                                                                                    End Sub
@@ -361,6 +361,41 @@ Public Class PantallasMenuTests
             Assert.Equal("Lomo extra", b.Valor("SELECT Nombre FROM ARTICULOS WHERE Cod_Articulo='AT31'"))
             Assert.True(cuenta(0) = 1 AndAlso cuenta(1) = 2, String.Join(" / ", b.Dialogos.Vistos))
             Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("0 tareas ejecutadas"))
+        End Using
+    End Sub
+    ' Transformación › Partes de trabajo › Partes de despiece, the part edited, Leer trazabilidad
+    ' (FParteTrazabilidadId): a scanned ID goes to the part; an unknown one is refused.
+    <Fact>
+    Public Sub PartesDeDespiece_LeerTrazabilidadAsignaElId()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_PARTES WHERE PARTE='D3100001'")
+            b.Sql("INSERT INTO TB_PARTES (PARTE,TIPO,NOMBRE,FECHA) VALUES ('D3100001','D','Despiece cerdo',CONVERT(DATETIME,'" & Format(Today, "yyyy-MM-dd") & "',120))")
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='931000001'")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID,COD_ARTICULO,Lote,PESO_BRUTO,TARA,Cantidad) VALUES ('931000001','AP31','L1',25,1,24)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim filas = -1
+            EnVentana(b, "FPartes", Sub(l)
+                                        Dim g = DirectCast(Base027.Ctl(l, "_strGridPartes"), DorraLor.XtraGridManager).GridV
+                                        g.FocusedRowHandle = Enumerable.Range(0, g.RowCount).First(Function(i) g.GetDataRow(i)(0).ToString = "D3100001")
+                                        b.Dialogos.Acciones("FParte") = Sub(p)
+                                                                            b.Dialogos.Acciones("FParteTrazabilidadId") = Sub(w)
+                                                                                                                              Dim t = CerradorDialogos.Todos(w).OfType(Of TextBox).First
+                                                                                                                              For Each id In {"999", "931000001"}
+                                                                                                                                  t.Text = id
+                                                                                                                                  GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(t, {New KeyEventArgs(Keys.Enter)})
+                                                                                                                              Next
+                                                                                                                              filas = FilasDe(w)
+                                                                                                                              w.Close()
+                                                                                                                          End Sub
+                                                                            Base027.Clic(Base027.Ctl(p, "LeerTrazabilidadToolStripMenuItem"))
+                                                                            p.Close()
+                                                                        End Sub
+                                        Base027.Clic(Base027.Ctl(l, "BEditar"))
+                                        l.Close()
+                                    End Sub, Sub() Base027.Clic(Base027.Ctl(m, "PartesDeDespieceToolStripMenuItem")))
+            Assert.True(filas = 1, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("D3100001", b.Valor("SELECT ParteDestino FROM ELEM_RECEPCION WHERE ID='931000001'"))
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No existe el ID 999"))
         End Using
     End Sub
 End Class
