@@ -4374,6 +4374,9 @@ CREATE TABLE TB_PARTES (
     FECHA_RECEPCION datetime,
     COD_PROVEEDOR varchar(20),
     COD_CLIENTE varchar(20),
+    COD_GANADERO varchar(20),
+    COD_PEDIDO varchar(22),
+    COD_PEDIDO_COMPRA varchar(22),
     PRIMARY KEY (PARTE)
 );
 
