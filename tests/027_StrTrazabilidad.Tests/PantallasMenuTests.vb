@@ -397,7 +397,7 @@ Public Class PantallasMenuTests
             Assert.Equal("D3100001", b.Valor("SELECT ParteDestino FROM ELEM_RECEPCION WHERE ID='931000001'"))
             Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No existe el ID 999"))
             ' The part's window read its header without fault (TB_PARTES lacked COD_GANADERO and the order codes).
-            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("Exception"))
+            Assert.True(Not b.Dialogos.Vistos.Any(Function(v) v.Contains("Exception")), String.Join(vbLf, b.Dialogos.Vistos))
         End Using
     End Sub
 End Class
