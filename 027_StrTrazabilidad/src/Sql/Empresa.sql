@@ -4503,6 +4503,9 @@ CREATE TABLE TB_PARTES (
     FECHA_RECEPCION datetime,
     COD_PROVEEDOR varchar(20),
     COD_CLIENTE varchar(20),
+    COD_GANADERO varchar(20),
+    COD_PEDIDO varchar(22),
+    COD_PEDIDO_COMPRA varchar(22),
     PRIMARY KEY (PARTE)
 );
 
@@ -4562,6 +4565,29 @@ CREATE TABLE TB_PARTES_PT (
     COD_ARTICULO varchar(20),
     Nombre varchar(100),
     PUESTO varchar(3),
+    UDS_CAJA float, TARA_BQTA float, ETI_PLU varchar(20), CADF_DIAS int, ETI_EAN_TIPO varchar(10),
+    ETI_EAN_PRE_IMPORTE varchar(20), ETI_EAN_PRE_PESO varchar(20), EAN_FABRICANTE varchar(20), PESO_FIJO float,
+    ETI_PARAMETRO varchar(50), ETI_HIJA varchar(20), N_ETI_HIJA int, LOTE varchar(50), COD_CLIENTE varchar(20), CLASEPESO varchar(10),
+    ETI_TEXTO_1 varchar(100),
+    ETI_TEXTO_2 varchar(100),
+    ETI_TEXTO_3 varchar(100),
+    ETI_TEXTO_4 varchar(100),
+    ETI_TEXTO_5 varchar(100),
+    ETI_TEXTO_6 varchar(100),
+    ETI_TEXTO_7 varchar(100),
+    ETI_TEXTO_8 varchar(100),
+    ETI_TEXTO_9 varchar(100),
+    ETI_TEXTO_10 varchar(100),
+    ETI_TEXTO_11 varchar(100),
+    ETI_TEXTO_12 varchar(100),
+    ETI_TEXTO_13 varchar(100),
+    ETI_TEXTO_14 varchar(100),
+    ETI_TEXTO_15 varchar(100),
+    ETI_TEXTO_16 varchar(100),
+    ETI_TEXTO_17 varchar(100),
+    ETI_TEXTO_18 varchar(100),
+    ETI_TEXTO_19 varchar(100),
+    ETI_TEXTO_20 varchar(100),
     PRIMARY KEY (PARTE, LINEA)
 );
 
