@@ -68,6 +68,8 @@ Public Class VentasTests
     Public Sub ListaDeCompras_MuestraLaRecepcion_YEditarAbreSuDocumento()
         Using b As New Base027
             Dim cod As String = ""
+            ' The list's current order is the first one: other tests' orders go first.
+            b.Sql("DELETE FROM " & StrTrazabilidad.StrT.Doc.AlbC.Tabla())
             Recibir(b, cod)
             Dim actual As String = "", editado As String = ""
             b.Dialogos.Acciones("FAlbCEditar") = Sub(e)
