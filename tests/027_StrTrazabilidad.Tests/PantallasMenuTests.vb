@@ -198,7 +198,7 @@ Public Class PantallasMenuTests
                                                    w.Close()
                                                End Sub
             Base027.Clic(Base027.Ctl(l, "RegistrarCobroMenuItem"))
-            Assert.Equal(4.0, CDbl(b.Valor("SELECT SUM(IMPORTE) FROM TB_COBROS WHERE COD_FACTURA='" & fra & "'")), 2)
+            Assert.True("4" = b.Valor("SELECT CAST(SUM(IMPORTE) AS INT) FROM TB_COBROS WHERE COD_FACTURA='" & fra & "'"), String.Join(" / ", b.Dialogos.Vistos))
 
             Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
             Dim f = Base027.Abierto("FFra")

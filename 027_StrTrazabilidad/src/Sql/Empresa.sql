@@ -3179,7 +3179,7 @@ CREATE TABLE TB_CLASIFICACION (
 
 CREATE TABLE TB_COBROS (
     COD_FACTURA varchar(20),
-    ID_COBRO int,
+    ID_COBRO varchar(20),
     Empresa varchar(20),
     DELEGACION varchar(10),
     Fecha datetime,
