@@ -18,6 +18,8 @@ Public Class VentasTests
     Private Shared Sub Proveedor(f As Form, codigo As String)
         Base027.Llamar(f, "FRecepcionar_Activated", f, EventArgs.Empty)
         DirectCast(Base027.Ctl(f, "RaNoHayPedidoPrevio"), RadioButton).Checked = True
+        ' The supplier's page, moved into view, shows its fields.
+        Assert.True(DirectCast(Base027.Ctl(f, "TOrigenTercero"), Control).Visible)
         ' The supplier type as its picker (BOrigenTipoTercero) leaves it, then the supplier.
         DirectCast(Base027.Ctl(f, "LOrigenTipoTercero"), Control).Text = "PRV"
         DirectCast(Base027.Ctl(f, "TOrigenTercero"), Control).Text = codigo

@@ -452,6 +452,8 @@ Friend Class FRecepcionar
                     TabC2.TabPages.Add(TabProveedor)
                     TabR.TabPages.Add(TabPedido)
                 End If
+                ' Mono shows a page moved in from the other tab control only once it is selected anew.
+                TabC2.SelectedIndex = -1 : TabC2.SelectedIndex = 0
 
                 ' In supplier mode this clears the supplier labels and the order label. They
                 ' refill only when a supplier field next changes.
