@@ -38,11 +38,12 @@ Partial Public Class Datos
     ''' <summary>
     ''' Returns the text before the first separador and removes it, with the separador, from
     ''' texto. When separador is absent the whole text is returned and texto becomes "". An empty
-    ''' separador means a space, so "A1  Name" gives "A1".
+    ''' separador means a tab when texto holds one (a picker's "code<Tab>name"), else a space, so
+    ''' "A1  Name" gives "A1".
     ''' </summary>
     Public Shared Function VCad(ByRef texto As String, Optional separador As String = " ") As String
         If texto Is Nothing Then texto = ""
-        If String.IsNullOrEmpty(separador) Then separador = " "
+        If String.IsNullOrEmpty(separador) Then separador = If(texto.Contains(vbTab), vbTab, " ")
         Dim p As Integer = texto.IndexOf(separador, StringComparison.Ordinal)
         Dim r As String
         If p < 0 Then
