@@ -9,16 +9,17 @@ Namespace StrTrazabilidad
     Partial Class FFrasLista
 
         Private Function TablaAlbaranes() As String
-            Return If(EsCompra, Doc.AlbC.Tabla("C", False) & " WHERE COD_FRA", _ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_FACTURA")
+            Return If(EsCompra, Doc.AlbC.Tabla("C", False), _ST.Core.Empresa.Docs.TablaAlbVCab)
+        End Function
+
+        ' The delivery notes' column that holds their invoice.
+        Private Function ColumnaFactura() As String
+            Return If(EsCompra, "COD_FRA", "COD_FACTURA")
         End Function
 
         ' The invoices of the list as filtered (the "Filtro actual" menu).
         Private Function FiltroActual() As String
             Return "COD_FACTURA IN (SELECT COD_FACTURA FROM (" & UltimaSql.Replace(" ORDER BY FECHA,COD_FACTURA", "") & ") Q)"
-        End Function
-
-        Private Function SeleccionEntreComillas() As String
-            Return String.Join(",", Array.ConvertAll(Seleccion(), Function(c) _Sesion.Db.SQL.PonComillas(c)))
         End Function
 
         Private Sub MenuActualDuplicar_Click(sender As Object, e As EventArgs) Handles MenuActualDuplicar.Click
@@ -172,15 +173,14 @@ Namespace StrTrazabilidad
                 W = "COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(Cod)
             End If
             Dim F As New SW.FGrDatos
-            F.MostrarLista(_Sesion.Db, "SELECT * FROM " & TablaAlbaranes() & " IN (SELECT COD_FACTURA FROM " & TablaCab & " WHERE " & W & ")", "Albaranes de las facturas", False, False, False, False, False, Nothing)
+            F.MostrarLista(_Sesion.Db, "SELECT * FROM " & TablaAlbaranes() & " WHERE " & ColumnaFactura() & " IN (SELECT COD_FACTURA FROM " & TablaCab & " WHERE " & W & ")", "Albaranes de las facturas", False, False, False, False, False, Nothing)
         End Sub
 
         ' The base of each listed invoice beside the sum of its delivery notes' bases (only those
         ' that differ for DiferenciasAlbFra).
         Private Sub ComparativoAlbFraMenuItem_Click(sender As Object, e As EventArgs) Handles ComparativoAlbFraMenuItem.Click, DiferenciasAlbFraMenuItem.Click
-            Dim Col As String = If(EsCompra, "COD_FRA", "COD_FACTURA")
             Dim Sql As String = "SELECT F.COD_FACTURA,F.COD_TERCERO,F.RAZON_SOCIAL,F.BASE_EUR AS BASE_FRA,SUM(A.BASE_EUR) AS BASE_ALB" &
-                                " FROM " & TablaCab & " F JOIN " & TablaAlbaranes().Split(" "c)(0) & " A ON A." & Col & "=F.COD_FACTURA" &
+                                " FROM " & TablaCab & " F JOIN " & TablaAlbaranes() & " A ON A." & ColumnaFactura() & "=F.COD_FACTURA" &
                                 " WHERE F." & FiltroActual() &
                                 " GROUP BY F.COD_FACTURA,F.COD_TERCERO,F.RAZON_SOCIAL,F.BASE_EUR"
             If sender Is DiferenciasAlbFraMenuItem Then Sql &= " HAVING ROUND(F.BASE_EUR-SUM(A.BASE_EUR),2)<>0"
