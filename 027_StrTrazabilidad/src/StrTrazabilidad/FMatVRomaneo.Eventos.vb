@@ -4,16 +4,10 @@ Namespace StrTrazabilidad
     ' unfit (APTA / NO APTA, the analysis result), a field of the choice, and editing records.
     Partial Public Class FMatVRomaneo
 
-        Private Sub MarcarComoAPTAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MarcarComoAPTAToolStripMenuItem.Click
-            If Datos.CambiarSeleccion(Seleccion, "MV_PartidasLin", "ResultadoAnalisis", "Resultado análisis", True, "A", "", "Id,Linea", LInfo) > 0 Then RellenaLv()
-        End Sub
-
-        Private Sub MarcarComoNOAPTAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MarcarComoNOAPTAToolStripMenuItem.Click
-            If Datos.CambiarSeleccion(Seleccion, "MV_PartidasLin", "ResultadoAnalisis", "Resultado análisis", True, "N", "", "Id,Linea", LInfo) > 0 Then RellenaLv()
-        End Sub
-
-        Private Sub SeleccionResultadoAnalisisMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionResultadoAnalisisMenuItem.Click
-            If Datos.CambiarSeleccion(Seleccion, "MV_PartidasLin", "ResultadoAnalisis", "Resultado análisis", True, "", "", "Id,Linea", LInfo) > 0 Then RellenaLv()
+        ''' <summary>The analysis result of the chosen carcasses: A (APTA), N (NO APTA), or the value asked.</summary>
+        Private Sub SeleccionResultadoAnalisisMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionResultadoAnalisisMenuItem.Click, MarcarComoAPTAToolStripMenuItem.Click, MarcarComoNOAPTAToolStripMenuItem.Click
+            Dim valor As String = If(sender Is MarcarComoAPTAToolStripMenuItem, "A", If(sender Is MarcarComoNOAPTAToolStripMenuItem, "N", ""))
+            If Datos.CambiarSeleccion(Seleccion, "MV_PartidasLin", "ResultadoAnalisis", "Resultado análisis", True, valor, "", "Id,Linea", LInfo) > 0 Then RellenaLv()
         End Sub
 
         Private Sub ValorDeCampoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ValorDeCampoToolStripMenuItem.Click
