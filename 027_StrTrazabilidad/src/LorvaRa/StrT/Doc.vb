@@ -16,7 +16,7 @@ Partial Public Class Doc
                 ' again. A path passed in is never checked here.
                 If Archivo = "" Then
                     Archivo = ModGlobal._ST.Core.ParametroConfiguracion("EdiDesadvArchivo")
-                    If Archivo = "" Then Archivo = SW.Util.FormGuardarArchivo("Archivo DESADV a generar", "Desadv.asc", "*.asc")
+                    If Archivo = "" Then Archivo = SW.Util.FormGuardarArchivo("Archivo DESADV a generar", "Desadv.asc", "Archivos DESADV|*.asc")
                     If Archivo = "" Then
                         MsgBox("operación cancelada")
                         Return False
