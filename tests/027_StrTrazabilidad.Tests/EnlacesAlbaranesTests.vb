@@ -34,7 +34,10 @@ Public Class EnlacesAlbaranesTests
         If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE TIPO='AV' AND SERIE='AA'") = "0" Then
             b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('AV', 'EMP1', '01', '9999', 'AA', 0)")
         End If
-        Dim albv = b.ST.Core.Empresa.Docs.AlbV
+        Dim docs = b.ST.Core.Empresa.Docs
+        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CDA')")
+        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CDA'")
+        Dim albv = docs.AlbV
         cod = albv.GrabarCabecera("V", "CDA", "0", Today, Today, "C")
         Assert.NotEqual(0, albv.GrabarLinea(cod, Today, "DA1", "CDA", "0", "C", "", 2, 7.0, 5.0, 2, 7.0))
         Dim m = b.Mostrar(New LorvaRa.FMain)
@@ -99,6 +102,39 @@ Public Class EnlacesAlbaranesTests
             Finally
                 Parametros(b, {"EdiDesadvArchivo", Nothing})
             End Try
+        End Using
+    End Sub
+
+    ' The list Actual › Edi shows for the note (FGridLista), as "title cod|rows|first cell of
+    ' the column given".
+    Private Shared Function Listado(l As Form, item As String, columna As String) As String
+        Base027.Clic(Base027.Ctl(l, item))
+        Dim g = DirectCast(Base027.Abierto("FGridLista"), DorraLor.FGridLista)
+        If g Is Nothing Then Return ""
+        Dim gv = g.StrGrid.GridV
+        Dim s = g.Text & "|" & gv.RowCount & "|" & If(gv.RowCount > 0, gv.GetRowCellValue(0, columna)?.ToString, "")
+        g.Close()
+        Return s
+    End Function
+
+    <Fact>
+    Public Sub Ventas_DatosEdiPaletsYSuContenido_YCopiarLineasParaExcel()
+        Using b As New Base027
+            Dim cod As String = ""
+            Dim l = ListaConAlbaran(b, cod)
+            b.Sql("UPDATE " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " SET EDI_ORDER='ORD-77' WHERE COD_PEDIDO='" & cod & "'")
+            b.Sql("INSERT INTO TB_PALET_EAN (COD_PEDIDO, SSCC, N_CAJAS) VALUES ('" & cod & "', '384000000000000024', 12)")
+            b.Sql("INSERT INTO TB_PALET_EAN_LIN (COD_PEDIDO, SSCC, LINEA) VALUES ('" & cod & "', '384000000000000024', 1)")
+            Assert.Equal("Datos EDI del pedido y albarán " & cod & "|1|ORD-77", Listado(l, "ActualEdiDatosPedAlbVMenuItem", "EDI_ORDER"))
+            Assert.Equal("Palets del albarán " & cod & "|1|12", Listado(l, "ActualEdiPaletsMenuItem", "N_CAJAS"))
+            Assert.Equal("Contenido de palets " & cod & "|1|384000000000000024", Listado(l, "ActualEdiContenidoPaletsMenuItem", "SSCC"))
+            ' Selección › Exportar › Copiar las líneas: titles, then the line, by tabs.
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(l, "SeleccionCopiarLineasExcelMenuItem"))
+            Dim filas = Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.None)
+            Assert.True(filas.Length = 2 AndAlso filas(0).Split(CChar(vbTab)).Contains("COD_ARTICULO") AndAlso filas(1).Split(CChar(vbTab)).Contains("DA1"), String.Join(" / ", filas))
+            b.Sql("DELETE FROM TB_PALET_EAN WHERE COD_PEDIDO='" & cod & "'")
+            b.Sql("DELETE FROM TB_PALET_EAN_LIN WHERE COD_PEDIDO='" & cod & "'")
         End Using
     End Sub
 

@@ -62,5 +62,44 @@ Partial Public Class FAlbVLista
         RellenaLV()
     End Sub
 
+    ' Actual › Edi: the current note's EDI data (the header fields the EDI files read), its pallets
+    ' (TB_PALET_EAN) and their contents (TB_PALET_EAN_LIN, as the dispatch advice reads them), shown
+    ' as Mostrar observaciones shows its table.
+    Private Sub MostrarDelPedido(titulo As String, sql As String)
+        Dim cod As String = DimeCodPedidoActual(True)
+        If cod = "" Then Exit Sub
+        Dim dt As DataTable = ConsultaDT(_Sesion.Db, sql, cod)
+        DorraLor.XtraGridManager.MostrarGrid_Listado(titulo & " " & cod, dt)
+    End Sub
+
+    Private Sub ActualEdiDatosPedAlbVMenuItem_Click(sender As Object, e As EventArgs) Handles ActualEdiDatosPedAlbVMenuItem.Click
+        MostrarDelPedido("Datos EDI del pedido y albarán", "SELECT COD_PEDIDO,EDI_ORDER,REF_PED_CLIENTE,EDI_DESADV,NC_PROVEEDOR,NC_CENTRO,NC_SECCION FROM " & _ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO=@p0")
+    End Sub
+
+    Private Sub ActualEdiPaletsMenuItem_Click(sender As Object, e As EventArgs) Handles ActualEdiPaletsMenuItem.Click
+        MostrarDelPedido("Palets del albarán", "SELECT * FROM TB_PALET_EAN WHERE COD_PEDIDO=@p0 ORDER BY SSCC")
+    End Sub
+
+    Private Sub ActualEdiContenidoPaletsMenuItem_Click(sender As Object, e As EventArgs) Handles ActualEdiContenidoPaletsMenuItem.Click
+        MostrarDelPedido("Contenido de palets", "SELECT * FROM TB_PALET_EAN_LIN WHERE COD_PEDIDO=@p0 ORDER BY SSCC,LINEA")
+    End Sub
+
+    ' Selección › Exportar › Copiar las líneas para pegar en Excel: the selected notes' lines on the
+    ' clipboard, a row each with its column names first, separated by tabs as Excel pastes them.
+    Private Sub SeleccionCopiarLineasExcelMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionCopiarLineasExcelMenuItem.Click
+        Dim dt As DataTable = Nothing
+        For Each cod As String In If(StrT.Datos.Grid.Seleccion(_StrGrid), {})
+            If cod = "" Then Continue For
+            Dim t As DataTable = ConsultaDT(_Sesion.Db, "SELECT * FROM " & _ST.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO=@p0 ORDER BY SIGES_NMLINEA", cod)
+            If dt Is Nothing Then dt = t Else dt.Merge(t)
+        Next
+        If dt Is Nothing Then MsgBox("No hay selección") : Exit Sub
+        Dim texto As New Text.StringBuilder(String.Join(vbTab, dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
+        For Each r As DataRow In dt.Rows
+            texto.Append(vbCrLf & String.Join(vbTab, r.ItemArray))
+        Next
+        If SW.Sistema.CopiarTexto(texto.ToString) Then Util.DarMensaje(dt.Rows.Count & " líneas copiadas")
+    End Sub
+
 End Class
 End Namespace
