@@ -128,6 +128,11 @@ Public Class EnlacesAlbaranesTests
             Assert.Equal("Datos EDI del pedido y albarán " & cod & "|1|ORD-77", Listado(l, "ActualEdiDatosPedAlbVMenuItem", "EDI_ORDER"))
             Assert.Equal("Palets del albarán " & cod & "|1|12", Listado(l, "ActualEdiPaletsMenuItem", "N_CAJAS"))
             Assert.Equal("Contenido de palets " & cod & "|1|384000000000000024", Listado(l, "ActualEdiContenidoPaletsMenuItem", "SSCC"))
+            ' The list's traceability graph follows the note selected.
+            Dim gv = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV
+            gv.ClearSelection() : gv.SelectRow(0)
+            Dim grafico = DirectCast(Base027.Ctl(l, "_graficoTraza"), StrTrazabilidad.__GraficoTrazabilidadDocs)
+            Assert.True(grafico IsNot Nothing AndAlso grafico.IdDoc = cod, String.Join(" / ", b.Dialogos.Vistos))
             ' Selección › Exportar › Copiar las líneas: titles, then the line, by tabs.
             Clipboard.Clear()
             Base027.Clic(Base027.Ctl(l, "SeleccionCopiarLineasExcelMenuItem"))
@@ -220,6 +225,12 @@ Public Class EnlacesAlbaranesTests
             Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
             GetType(Control).GetMethod("OnDoubleClick", bf).Invoke(Base027.Ctl(l, "LEmpresa"), {EventArgs.Empty})
             Assert.True(empresa.Enabled)
+            ' The supplier type's name beside its code on leaving the box.
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='PRM'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo) VALUES ('PRM', 'Proveedores', 'P')")
+            DirectCast(Base027.Ctl(l, "TTipo"), Control).Text = "PRM"
+            GetType(Control).GetMethod("OnLeave", bf).Invoke(Base027.Ctl(l, "TTipo"), {EventArgs.Empty})
+            Assert.Equal("Proveedores", DirectCast(Base027.Ctl(l, "LTipo"), Control).Text)
             GetType(Control).GetMethod("OnMouseDown", bf).Invoke(Base027.Ctl(l, "LInfo"), {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
             Base027.Pausa()
             Assert.True(b.Dialogos.Vistos.Any(Function(v) v.Contains("Pedidos pendientes")), String.Join(" / ", b.Dialogos.Vistos))
