@@ -1341,6 +1341,16 @@ CREATE TABLE MV_ClasificacionInterna (
     PRIMARY KEY (Tipo, Codigo)
 );
 
+CREATE TABLE MV_Precios (
+    Tipo varchar(15) NOT NULL,
+    Clasificacion varchar(10) NOT NULL,
+    Especial bit NOT NULL,
+    PesoHasta float NOT NULL,
+    Precio float,
+    ClasifInterna varchar(5),
+    PRIMARY KEY (Tipo, Clasificacion, Especial, PesoHasta)
+);
+
 CREATE TABLE MV_ClasifGrasa (
     Tipo varchar(15) NOT NULL,
     Codigo varchar(5) NOT NULL,

@@ -18,8 +18,8 @@ Namespace StrTrazabilidad
             LNetoT.Text = Format(n1 + n2, _ST.Core.FormatoPeso)
         End Sub
 
-        ''' <summary>The halves' weights take the decimal key as the scale's weight boxes do.</summary>
-        Private Sub TBruto1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TBruto1.KeyPress, TBruto2.KeyPress, CoTara1.KeyPress, CoTara2.KeyPress
+        ''' <summary>The halves' weights, the price and the amount take the decimal key as the scale's weight boxes do.</summary>
+        Private Sub TBruto1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TBruto1.KeyPress, TBruto2.KeyPress, CoTara1.KeyPress, CoTara2.KeyPress, TPrecio.KeyPress, TImporte.KeyPress
             SW.Form.__Eventos.KeyPress_CorrigeComa(e)
         End Sub
 
@@ -103,7 +103,7 @@ Namespace StrTrazabilidad
             _ST.Core.Empresa.Etiquetas.SacarRistraGenerica()
         End Sub
 
-        Private Sub RepetirEtiquetasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RepetirEtiquetasToolStripMenuItem.Click
+        Private Sub RepetirEtiquetasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RepetirEtiquetasToolStripMenuItem.Click, BRepetirEtiquetas.Click
             Dim id, linea As Integer
             If _UltimoId <> "" AndAlso StrT.Doc.MatV.Partidas.Linea.DimeId(_UltimoOrden, id, linea) Then SacarEtiqueta(id, linea)
         End Sub

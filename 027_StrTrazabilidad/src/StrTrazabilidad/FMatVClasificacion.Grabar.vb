@@ -10,16 +10,17 @@ Namespace StrTrazabilidad
                 If TClasificacion.Text = "" Then MsgBox("Indique la clasificación") : Return
                 Dim q = _Sesion.Db.SQL
                 Dim Sql As String = "UPDATE MV_PartidasLin SET Clasificacion=" & q.PonComillas(TClasificacion.Text) &
-                                    ",ClasifInterna=" & q.PonComillas(CoClasificacionInterna.Text) &
+                                    ",ClasifInterna=" & q.PonComillas(If(CoClasificacionInternaForzada.Text <> "", CoClasificacionInternaForzada.Text, CoClasificacionInterna.Text)) &
                                     ",CodArticulo=" & q.PonComillas(TArticulo.Text) &
-                                    ",PesoBruto=" & q.A_Numero(TPesoBruto.Text.A_Double) &
+                                    ",PesoBruto=" & q.A_Numero(TPesoBruto.Text.A_Double) & ",Tara=" & q.A_Numero(CoTara.Text.A_Double) &
                                     ",PrecioCompra=" & q.A_Numero(TPrecio.Text.A_Double) &
-                                    ",ImporteCompra=" & q.A_Numero(TImporte.Text.A_Double) &
+                                    ",ImporteCompra=" & q.A_Numero(TImporte.Text.A_Double) & ",EsPrecioAlzado=" & If(ChPrecioAlzado.Checked, 1, 0) &
                                     ",Tara1=" & q.A_Numero(CoTara1.Text.A_Double) & ",Tara2=" & q.A_Numero(CoTara2.Text.A_Double) &
                                     ",Bruto1=" & q.A_Numero(TBruto1.Text.A_Double) & ",Bruto2=" & q.A_Numero(TBruto2.Text.A_Double) &
                                     ",FechaClasificacion=" & q.A_Fecha(Now) &
                                     " WHERE Id=" & LId.Text.A_Integer & " AND Linea=" & LLinea.Text.A_Integer
                 If _Sesion.Db.EjecutarSql(Sql, False) <= 0 Then Return
+                StrT.Doc.MatV.Partidas.ColocarPesos(LId.Text.A_Integer, LLinea.Text.A_Integer)
                 _UltimoId = LId.Text : _UltimoOrden = LOrden.Text.A_Integer
                 SacarEtiqueta(LId.Text.A_Integer, LLinea.Text.A_Integer)
                 ColocaSiguiente()
