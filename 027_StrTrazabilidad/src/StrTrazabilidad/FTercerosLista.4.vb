@@ -582,7 +582,7 @@ Partial Friend Class FTercerosLista
 
     End Function
 
-    Private Sub TiposTerceroMenuItem_Click(sender As Object, e As EventArgs) Handles TiposTerceroMenuItem.Click
+    Private Sub TiposTerceroMenuItem_Click(sender As Object, e As EventArgs) Handles TiposTerceroMenuItem.Click, TiposBasicosDeTercerosMenuItem.Click
         Try
 
             _ST.Core.Empresa.TiposTercero.WinPantallaMaestro(Me.ParentForm, "")

@@ -50,10 +50,38 @@ Namespace StrTrazabilidad
             ComprasMenuItem.DropDown.Show(ToolStrip1, New Point(TSL_Compras.Bounds.Left, TSL_Compras.Bounds.Bottom))
         End Sub
 
-        ' The block button's caption follows the third party in focus (its Click blocks or unblocks by it).
-        Private Sub TSBBloquear_MouseEnter(sender As Object, e As EventArgs) Handles TSBBloquear.MouseEnter
+        ' The block button's caption follows the third party in focus (its Click blocks or unblocks by it),
+        ' and so does the Tercero actual menu's item, which shares that Click, when the menu opens.
+        Private Sub TSBBloquear_MouseEnter(sender As Object, e As EventArgs) Handles TSBBloquear.MouseEnter, TerceroActualToolStripMenuItem.DropDownOpening
             Dim Cod As String = TerceroActual("", "", "")
             If Cod <> "" Then TSBBloquear.Text = If(_ST.Core.Empresa.Terceros.EstaBloqueado(Cod, False, True), "Desbloquear", "Bloquear")
+            ActualBloquearMenu.Text = TSBBloquear.Text
+        End Sub
+
+        ' PVPs del cliente: the prices of its PVP tariff (TarifaPvp of its centre, else of the third party).
+        Private Sub TerceroActualPVPsMenuItem_Click(sender As Object, e As EventArgs) Handles TerceroActualPVPsMenuItem.Click
+            Dim Tipo As String = "", Centro As String = ""
+            Dim Cod As String = TerceroActual(Tipo, Centro, "")
+            If Cod = "" Then Exit Sub
+            Dim Tarifa As String = _ST.Core.Empresa.Tarifas.DimeTarifa(False, Tipo, Cod, Centro, True)
+            If Tarifa = "" Then MsgBox("El cliente " & Cod & " no tiene tarifa PVP") Else StrT.Datos.Tarifas.PantallaLista(MdiParent, Tarifa)
+        End Sub
+
+        ' The customer's units by article (TB_UD_TERCERO; UD_REC is the unit its order lines take).
+        Private Sub UdsPedidoFacturacionRecCliente_Click(sender As Object, e As EventArgs) Handles UdsPedidofacturaciónrecClienteToolStripMenuItem.Click
+            Dim Cod As String = TerceroActual("", "", "")
+            If Cod = "" Then Exit Sub
+            Dim F As New SW.FGrDatos
+            F.MostrarLista(_Sesion.Db, "SELECT * FROM TB_UD_TERCERO WHERE COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(Cod) & " ORDER BY COD_ARTICULO", "Uds. del cliente " & Cod, False, True, True, False, False, Nothing)
+        End Sub
+
+        ' Estadística: the analysis of the third party in focus (data, sales and purchases by months, portfolio).
+        Private Sub TSB_Estadistica_Click(sender As Object, e As EventArgs) Handles TSB_Estadistica.Click
+            Dim Cod As String = TerceroActual("", "", "")
+            If Cod = "" Then Exit Sub
+            Using F As New CalriRia.FrmAnalisisTercero(_ST.Core, Cod)
+                F.ShowDialog()
+            End Using
         End Sub
 
         ''' <summary>The accounts of the third party's customer type (COD_TIPO_DEFECTO) and supplier type (COD_TIPO_P).</summary>
