@@ -18,10 +18,10 @@ Namespace SW.Form
         ''' <summary>Where Enter_ColocaTextoCampo shows the Tag (the field) of the control entered.</summary>
         Public Property EtiquetaTag As Object
 
-        ''' <summary>Every box inside the container turns its text red when the user changes it (not while Rellenando).</summary>
+        ''' <summary>Every box (also a DevExpress editor, a search lookup's choice) inside the container turns its text red when the user changes it (not while Rellenando).</summary>
         Public Sub ColocarRojoAlCambiar(contenedor As WF.Control, Optional recursivo As Boolean = True)
             For Each c As WF.Control In contenedor.Controls
-                If TypeOf c Is WF.TextBoxBase OrElse TypeOf c Is WF.ComboBox Then
+                If TypeOf c Is WF.TextBoxBase OrElse TypeOf c Is WF.ComboBox OrElse TypeOf c Is DevExpress.XtraEditors.TextEdit Then
                     RemoveHandler c.TextChanged, AddressOf Rojo_TextChanged
                     AddHandler c.TextChanged, AddressOf Rojo_TextChanged
                 ElseIf TypeOf c Is WF.CheckBox Then

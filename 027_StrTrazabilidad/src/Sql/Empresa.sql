@@ -5918,6 +5918,16 @@ SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_TERC_TIPO
 UNION
 SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_CENTROS_TIPO;
 
+-- The suppliers and the customers as 028's third-party lookups read them (Terceros.DimeTercero):
+-- a party with a type of that kind (its own or a centre's); EMPRESA NULL = shared by every company.
+CREATE VIEW V_Proveedores AS
+SELECT T.*, NULL AS EMPRESA FROM TB_TERCEROS T
+WHERE T.COD_TIPO_P IS NOT NULL OR T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'P');
+
+CREATE VIEW V_Clientes AS
+SELECT T.*, NULL AS EMPRESA FROM TB_TERCEROS T
+WHERE T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'C');
+
 -- The owner of each deposit document (the deposit's exit lists its elements by owner): the
 -- owner it was handed to (CodPropietario) once there is one, else the document's party.
 CREATE VIEW TB_DEPO_CAB_PROP AS

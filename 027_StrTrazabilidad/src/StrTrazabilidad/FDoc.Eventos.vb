@@ -189,5 +189,26 @@ Partial Public Class FDoc
         SW.Util.MostrarCalendario(TSegundaFecha)
     End Sub
 
+    ''' <summary>
+    ''' "Actualizar datos de terceros y artículos": the third parties', centres' and articles' tables
+    ''' that the lookups keep are read again, and the header shows the third party and centre as the
+    ''' master has them now. "Permitir clientes y proveedores inactivos" does the same with inactive
+    ''' ones taken in or left out (the lookup's kept table holds the flag it was read with).
+    ''' </summary>
+    Private Sub ActualizarDatosMenuItem_Click(sender As Object, e As EventArgs) Handles ActualizarDatosMenuItem.Click, PermitirInactivosMenuItem.Click
+        _ST.BorrarCache()
+        With _ST.Core.Empresa
+            .Terceros.z_DT_Clientes = Nothing
+            .Terceros.z_DT_Proveedores = Nothing
+            .Centros.z_DT_ClientesCentros = Nothing
+            .Centros.z_DT_ProveedoresCentros = Nothing
+        End With
+        Dim Nombre As String = "", NombreCentro As String = ""
+        If _ST.Core.Empresa.Terceros.DimeTerceroCentro(_EsCompra, TTercero.Text, TCentro.Text, NombreTercero:=Nombre, NombreCentro:=NombreCentro,
+                                                      PermitirInactivos:=PermitirInactivosMenuItem.Checked) = 0 Then Nombre = "" : NombreCentro = ""
+        LTerceroNombre.Text = Nombre
+        LCentroNombre.Text = NombreCentro
+    End Sub
+
 End Class
 End Namespace
