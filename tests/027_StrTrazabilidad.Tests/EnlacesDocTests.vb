@@ -35,7 +35,7 @@ Public Class EnlacesDocTests
         End Using
     End Sub
 
-    ' An inactive supplier is left out until Permitir inactivos is ticked, and again once untick.
+    ' An inactive supplier is left out until Permitir inactivos is ticked, and again once it is unticked.
     <Fact>
     Public Sub Oferta_PermitirInactivos_TomaOQuitaElInactivo()
         Using b As New Base027
@@ -55,10 +55,11 @@ Public Class EnlacesDocTests
         End Using
     End Sub
 
-    ' The card's sales VAT type (a search lookup) is saved once changed; opening the card marks
-    ' nothing, so the purchase type left alone is not written.
+    ' The card's sales VAT type (a search lookup) is saved once changed, and so is the Mecalux date
+    ' unlocked and corrected (its TextChanged is the card's red-marking loop); opening the card
+    ' marks nothing, so the purchase type left alone is not written.
     <Fact>
-    Public Sub Articulo_TipoIvaVentas_SeGrabaAlCambiar()
+    Public Sub Articulo_TipoIvaVentasYFechaMecalux_SeGrabanAlCambiar()
         Using b As New Base027
             b.Sql("DELETE FROM D_Tipos_Iva WHERE TipIva IN ('G','R')")
             b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('G', 'General', 21, 5.2)")
@@ -68,7 +69,10 @@ Public Class EnlacesDocTests
             Dim e = b.Mostrar(New StrTrazabilidad.FArticulosEditar("A932"))
             Assert.NotEqual(Color.Red, e.SL_TipoIvaCompras.ForeColor)
             e.SL_TipoIvaVentas.EditValue = "R"
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(e.LFechaMecalux, {EventArgs.Empty})
+            e.TFechaMecalux.Text = Format(New Date(2026, 2, 2), "d")
             Base027.Clic(e.BCerrar)
+            Assert.Equal(New Date(2026, 2, 2), CDate(b.ST.Core.dbE.DimeValorCampo("SELECT FECHA_MECALUX FROM ARTICULOS WHERE COD_ARTICULO='A932'")))
             Assert.Equal("R", b.Valor("SELECT TipoIvaVenta FROM ARTICULOS WHERE COD_ARTICULO='A932'"))
             Assert.Equal("G", b.Valor("SELECT TipoIvaCompra FROM ARTICULOS WHERE COD_ARTICULO='A932'"))
         End Using
