@@ -8,18 +8,14 @@ Namespace StrTrazabilidad
             Try
                 If LId.Text = "" OrElse LLinea.Text = "" Then Return
                 If TClasificacion.Text = "" Then MsgBox("Indique la clasificación") : Return
-                Dim q = _Sesion.Db.SQL
-                Dim Sql As String = "UPDATE MV_PartidasLin SET Clasificacion=" & q.PonComillas(TClasificacion.Text) &
-                                    ",ClasifInterna=" & q.PonComillas(If(CoClasificacionInternaForzada.Text <> "", CoClasificacionInternaForzada.Text, CoClasificacionInterna.Text)) &
-                                    ",CodArticulo=" & q.PonComillas(TArticulo.Text) &
-                                    ",PesoBruto=" & q.A_Numero(TPesoBruto.Text.A_Double) & ",Tara=" & q.A_Numero(CoTara.Text.A_Double) &
-                                    ",PrecioCompra=" & q.A_Numero(TPrecio.Text.A_Double) &
-                                    ",ImporteCompra=" & q.A_Numero(TImporte.Text.A_Double) & ",EsPrecioAlzado=" & If(ChPrecioAlzado.Checked, 1, 0) &
-                                    ",Tara1=" & q.A_Numero(CoTara1.Text.A_Double) & ",Tara2=" & q.A_Numero(CoTara2.Text.A_Double) &
-                                    ",Bruto1=" & q.A_Numero(TBruto1.Text.A_Double) & ",Bruto2=" & q.A_Numero(TBruto2.Text.A_Double) &
-                                    ",FechaClasificacion=" & q.A_Fecha(Now) &
-                                    " WHERE Id=" & LId.Text.A_Integer & " AND Linea=" & LLinea.Text.A_Integer
-                If _Sesion.Db.EjecutarSql(Sql, False) <= 0 Then Return
+                Dim Sql As String = "UPDATE MV_PartidasLin SET Clasificacion={0},ClasifInterna={1},CodArticulo={2},PesoBruto={3},Tara={4}," &
+                                    "PrecioCompra={5},ImporteCompra={6},EsPrecioAlzado={7},Tara1={8},Tara2={9},Bruto1={10},Bruto2={11}," &
+                                    "FechaClasificacion={12} WHERE Id={13} AND Linea={14}"
+                Dim Valores() As Object = {TClasificacion.Text, If(CoClasificacionInternaForzada.Text <> "", CoClasificacionInternaForzada.Text, CoClasificacionInterna.Text),
+                                           TArticulo.Text, TPesoBruto.Text.A_Double, CoTara.Text.A_Double, TPrecio.Text.A_Double, TImporte.Text.A_Double,
+                                           If(ChPrecioAlzado.Checked, 1, 0), CoTara1.Text.A_Double, CoTara2.Text.A_Double, TBruto1.Text.A_Double,
+                                           TBruto2.Text.A_Double, Now, LId.Text.A_Integer, LLinea.Text.A_Integer}
+                If _Sesion.Db.EjecutarSqlParametros(Sql, Valores, False) <= 0 Then Return
                 StrT.Doc.MatV.Partidas.ColocarPesos(LId.Text.A_Integer, LLinea.Text.A_Integer)
                 _UltimoId = LId.Text : _UltimoOrden = LOrden.Text.A_Integer
                 SacarEtiqueta(LId.Text.A_Integer, LLinea.Text.A_Integer)
