@@ -41,6 +41,19 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub CerrarElPrograma_TerminaLaSesionDelUsuario()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            ' A session as a sign-in through the session's user screen starts it (S_Sesiones).
+            Dim id = b.ST.Core.SesionIniciar()
+            Assert.True(id > 0)
+            Assert.Equal("", SL.__DB.__A_Texto(b.ST.Core.dbComunes.DimeValorCampo("SELECT Hasta FROM S_Sesiones WHERE Id=" & id)))
+            f.Close()
+            Assert.NotEqual("", SL.__DB.__A_Texto(b.ST.Core.dbComunes.DimeValorCampo("SELECT Hasta FROM S_Sesiones WHERE Id=" & id)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SeleccionarConexionYEmpresa_ConectaLaElegida_YCancelarNoCambiaNada()
         Using b As New Base027
             Dim f = b.Mostrar(New LorvaRa.FMain)

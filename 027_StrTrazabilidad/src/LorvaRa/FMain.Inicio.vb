@@ -20,6 +20,16 @@ Namespace LorvaRa
             End Try
         End Sub
 
+        ''' <summary>Leaving the program ends the user's session as a change of user does: the user's last state is kept and the session's S_Sesiones row gets its end.</summary>
+        Private Sub FMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+            Try
+                _ST.Seguridad.Usuario.GuardarUltimoEstado()
+                _Sesion.CerrarSesion()
+            Catch ex As Exception
+                SW.Util.MostrarError(ex)
+            End Try
+        End Sub
+
         ''' <summary>Menus by the profile's permissions, then the masters' entries and the user's own menus (Menus.xml); Regenerar after a change of company.</summary>
         Private Function GenerarMenus(Regenerar As Boolean) As Boolean
             Try

@@ -51,6 +51,19 @@ Namespace StrTrazabilidad
             RellenaLv()
         End Sub
 
+        ''' <summary>The first activation makes the filter boxes select their text on entering, as the other lists do.</summary>
+        Private Sub FMatVRomaneo_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+            If _FormCargado Then Return
+            _FormCargado = True
+            _Eventos = New SW.Form.__Eventos
+            _Eventos.Enter_SelectAll(Me)
+        End Sub
+
+        ''' <summary>Closing keeps the list's column layout (VaciarLista saves it).</summary>
+        Private Sub FMatVRomaneo_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+            _StrGrid?.VaciarLista()
+        End Sub
+
         ''' <summary>The rows chosen in the list.</summary>
         Private Function Seleccion() As DataTable
             Return _StrGrid.Seleccion()
