@@ -106,6 +106,38 @@ Namespace StrTrazabilidad
             RellenaLinea()
         End Sub
 
+        ''' <summary>The line's flag (Intervenida), as the two buttons write it, shown whenever its dates are loaded.</summary>
+        Private Sub TFechaIntervencion_EditValueChanged(sender As Object, e As EventArgs) Handles TFechaIntervencion.EditValueChanged, TFechaLiberacion.EditValueChanged
+            ChCanalIntervenida.Checked = _Sesion.Db.A_Boolean(StrT.Doc.MatV.Partidas.Linea.DimeValorCampo(z_Partida, z_Linea, "Intervenida"))
+        End Sub
+
+        ''' <summary>An intervened carcass shows "Canal intervenida" and can be released.</summary>
+        Private Sub ChCanalIntervenida_CheckedChanged(sender As Object, e As EventArgs) Handles ChCanalIntervenida.CheckedChanged
+            ChCanalIntervenida.Visible = ChCanalIntervenida.Checked
+            BLiberar.Enabled = ChCanalIntervenida.Checked
+        End Sub
+
+        ''' <summary>The farmer of the farm typed, found as a new line's is on saving (DimeExplotacion).</summary>
+        Private Sub TExplotacionNacimiento_Leave(sender As Object, e As EventArgs) Handles TExplotacionNacimiento.Leave
+            Dim cod As String = ""
+            If StrT.Datos.Terceros.DimeExplotacion(TExplotacionNacimiento.Text, "", cod, "", True) Then TCodTerceroNacimiento.Text = cod : TCodTerceroNacimiento_Leave(Nothing, Nothing)
+        End Sub
+
+        Private Sub TUltimaExplotacion_Leave(sender As Object, e As EventArgs) Handles TUltimaExplotacion.Leave
+            Dim cod As String = ""
+            If StrT.Datos.Terceros.DimeExplotacion(TUltimaExplotacion.Text, "", cod, "", True) Then TCodTerceroUltimaExpl.Text = cod : TCodTerceroUltimaExpl_Leave(Nothing, Nothing)
+        End Sub
+
+        ''' <summary>Ganadero nacimiento / Ganadero crianza (underlined): the farmer's card.</summary>
+        Private Sub Label22_Click(sender As Object, e As EventArgs) Handles Label22.Click, Label20.Click
+            Dim cod As String = If(sender Is Label20, TCodTerceroNacimiento.Text, TCodTerceroUltimaExpl.Text)
+            If cod <> "" AndAlso StrT.Datos.Terceros.PantallaEditar(cod) Then TCodTerceroNacimiento_Leave(Nothing, Nothing) : TCodTerceroUltimaExpl_Leave(Nothing, Nothing)
+        End Sub
+
+        Private Sub TSB_IncCopiar_Click(sender As Object, e As EventArgs) Handles TSB_IncCopiar.Click
+            SW.Form.Control.LV.Copiar(LvInc, True, False)
+        End Sub
+
     End Class
 
 End Namespace

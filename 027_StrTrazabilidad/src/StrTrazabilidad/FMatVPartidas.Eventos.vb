@@ -74,6 +74,43 @@ Namespace StrTrazabilidad
                StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion(), "MV_Partidas", Campo, "", True, "", "", "Id") > 0 Then RellenaLista()
         End Sub
 
+        ''' <summary>Actual > Borrar liquidaciones de compra: the purchase invoice of the lot in focus deleted as any invoice is (Fra.Borrar lifts the lots' settlement mark).</summary>
+        Private Sub BorrarLiquidacionesDeCompraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BorrarLiquidacionesDeCompraToolStripMenuItem.Click
+            If IdActual() = 0 Then Return
+            Dim fra As String = StrT.Doc.MatV.Partidas.DimeValorCampo(IdActual(), "FraCCanales")
+            If fra = "" Then MsgBox("La partida no tiene factura de compra") : Return
+            If StrT.Doc.Fra.Borrar(True, fra) Then RellenaLista()
+        End Sub
+
+        ''' <summary>Selección > Generar registros de entrada en almacén: each animal of the chosen lots as its element (the weighing's ID), as the hanging-goods entry makes it.</summary>
+        Private Sub SeleccionGenerarAlmacenMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionGenerarAlmacenMenuItem.Click
+            Dim Ids = StrT.Datos.Grid.Seleccion(_StrGrid)
+            If Ids Is Nothing OrElse Ids.Length = 0 Then Return
+            Dim FF As New SW.FListaMensajes
+            For Each Id In Ids
+                FF.NuevaLinea("Partida " & Id & ": " & _ST.Core.Empresa.MatV.Partidas.GenerarIdPesadaDefinitiva(CInt(Id), FF) & " registros generados")
+            Next
+            FF.ShowDialog()
+        End Sub
+
+        ''' <summary>Filtro actual > Exportar a archivo de texto: the lots listed through the export template asked (as the romaneo exports).</summary>
+        Private Sub GenerarArchivoDeTextoMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarArchivoDeTextoMenuItem.Click
+            Dim formato As String = ""
+            Dim ids = IdsLista().Select(Function(i) CInt(i).ToString).ToArray
+            If ids.Length > 0 AndAlso SW.Util.StrInputBox("Formato de exportacion:", formato, False, False, "", False, False, False, False) Then
+                Call New StrGeneradorArchivos.ClGeneradorArchivos().EjecutarPlantilla(_Sesion.Db, formato, "C.Id IN (" & String.Join(",", ids) & ")")
+            End If
+        End Sub
+
+        ''' <summary>Lista > Instrucción SQL: the last query of the list, for administrators (as the other lists show it).</summary>
+        Private Sub InstruccionSqlMenuItem_Click(sender As Object, e As EventArgs) Handles InstruccionSqlMenuItem.Click
+            If _ST.Core.Sistema.EsAdministrador(False, "") Then SW.Util.StrInputBox("Ultima SQL", _UltimaSql, False, False, "", False, True, False, False)
+        End Sub
+
+        Private Sub BComercial_Click(sender As Object, e As EventArgs) Handles BComercial.Click
+            _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TComercial, True)
+        End Sub
+
     End Class
 
 End Namespace

@@ -20,7 +20,9 @@ Namespace StrTrazabilidad
                     "(SELECT COUNT(*) FROM MV_PartidasLin L WHERE L.Id=C.Id) AS Animales FROM MV_Partidas C WHERE C.FechaAnulacion IS NULL"
                 Sql &= q.CondicionFechas("C.Fecha", TFechaDesde.Text, TFechaHasta.Text)
                 If TTercero.Text <> "" Then Sql &= " AND C.CodTercero=" & q.PonComillas(TTercero.Text)
-                _StrGrid.RellenaLista(Sql & " ORDER BY C.Id")
+                Sql &= q.DimeFiltroSucesivo("C", "Comercial", TComercial.Text)
+                _UltimaSql = Sql & " ORDER BY C.Id"
+                _StrGrid.RellenaLista(_UltimaSql)
                 LNRegistros.Text = _StrGrid.GridV.RowCount.ToString
                 Return True
             Catch ex As Exception

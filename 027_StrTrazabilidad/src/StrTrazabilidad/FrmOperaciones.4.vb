@@ -847,6 +847,17 @@ Partial Public Class FrmOperaciones
             Util.MostrarError(ex, "")
         End Try
     End Sub
+
+    ''' <summary>Seguimiento: the production chart, as FMain's CYE - Gráfico opens it.</summary>
+    Private Sub BCyeSeguimiento_Click(sender As Object, e As EventArgs) Handles BCyeSeguimiento.Click
+        Dim F As New StrProduccion.FGraficoProduccion(_Sesion.Db)
+        If MdiParent Is Nothing Then F.ShowDialog() Else F.MdiParent = MdiParent : F.Show()
+    End Sub
+
+    ''' <summary>Etiquetas de seguimiento en la línea ("ristras ... equivalente a los precintos"): the generic label run.</summary>
+    Private Sub BMatVEti_Click(sender As Object, e As EventArgs) Handles BMatVEti.Click
+        _ST.Core.Empresa.Etiquetas.SacarRistraGenerica()
+    End Sub
 #End Region
 #Region "OPCIONES DE VISUALIZACION"
     Private Sub ChSac_CheckedChanged(sender As Object, e As EventArgs) Handles ChSacVacuno.CheckedChanged, ChSacVacunoClasificacion.CheckedChanged, ChSacVacunoCrotales.CheckedChanged, ChSacVacunoDespojos.CheckedChanged, ChSacPorcino.CheckedChanged
