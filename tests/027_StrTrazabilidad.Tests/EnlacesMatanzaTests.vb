@@ -32,11 +32,12 @@ Public Class EnlacesMatanzaTests
 
     ' The animal's card: a farm code gives its farmer (an unknown one leaves the code), the
     ' underlined "Ganadero crianza" opens the farmer's card, and an intervened carcass shows its
-    ' flag and can be released (Liberar is off until then).
+    ' flag and can be released (Liberar is off until then); the incidences are copied as a list.
     <Fact>
     Public Sub LineaDePartida_ExplotacionDaGanadero_FichaEIntervencion()
         Using b As New Base027
             Dim id = Partida(b, "G41")
+            b.Sql("INSERT INTO MV_Incidencias (Id, Linea, Incidencia, Descripcion) VALUES (" & id & ", 1, 'HIG', 'Hígado')")
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FTercero") = Sub(t)
                                                   vistos.Add("ficha " & CStr(Base027.Ctl(t, "_CodTercero")))
@@ -58,14 +59,16 @@ Public Class EnlacesMatanzaTests
                     vistos.Add(estado())
                     Base027.Clic(c("BLiberar"))
                     vistos.Add(estado())
+                    Base027.Clic(Base027.Ctl(l, "TSB_IncCopiar"))
+                    vistos.Add(Clipboard.GetText().Contains("HIG" & vbTab & "Hígado").ToString)
                     l.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
-            Assert.Equal({"[]", "G41|Ganadero G41|G41", "ficha G41", "False|False", "True|True", "False|False"}, vistos.ToArray)
+            Assert.Equal({"[]", "G41|Ganadero G41|G41", "ficha G41", "False|False", "True|True", "False|False", "True"}, vistos.ToArray)
         End Using
     End Sub
 
-    ' The lots list: the agent filter; Selección > Generar registros de entrada en almacén makes
+    ' The lots list: the agent filter (Lista > Instrucción SQL shows it); Selección > Generar registros de entrada en almacén makes
     ' each animal's element once; Filtro actual > Exportar a archivo de texto runs the template
     ' asked on the lots listed.
     <Fact>
@@ -87,6 +90,8 @@ Public Class EnlacesMatanzaTests
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Dim v = DirectCast(DirectCast(Base027.Ctl(lista, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView, GridView)
                     filas = v.RowCount
+                    Base027.Clic(Base027.Ctl(lista, "InstruccionSqlMenuItem"))
+                    Base027.Pausa()
                     For vez = 1 To 2
                         v.SelectAll()
                         Base027.Clic(Base027.Ctl(lista, "SeleccionGenerarAlmacenMenuItem"))
@@ -100,6 +105,7 @@ Public Class EnlacesMatanzaTests
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
             Assert.True(1 = filas, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("C.Comercial='A42'"))
             Assert.True("" <> idElem, String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal(idElem, b.Valor("SELECT IdElem FROM MV_PartidasLin WHERE Id=" & id))
             Assert.Equal("1", elementos)
@@ -142,7 +148,8 @@ Public Class EnlacesMatanzaTests
         End Using
     End Sub
 
-    ' FrmOperaciones (INICIAR:OPERACIONES), CYE > Seguimiento: the production chart.
+    ' FrmOperaciones (INICIAR:OPERACIONES): CYE > Seguimiento opens the production chart; Vacuno >
+    ' Etiquetas de seguimiento en la línea asks the generic label of the run.
     <Fact>
     Public Sub Operaciones_SeguimientoAbreElGraficoDeProduccion()
         Using b As New Base027
@@ -154,8 +161,11 @@ Public Class EnlacesMatanzaTests
             Dim op = b.Mostrar(New StrTrazabilidad.FrmOperaciones(b.ST.Core))
             Base027.Clic(Base027.Ctl(op, "BCyeSeguimiento"))
             Base027.Pausa()
+            Base027.Clic(Base027.Ctl(op, "BMatVEti"))
+            Base027.Pausa()
             op.Close()
             Assert.Equal("Gráfico de producción", titulo)
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.StartsWith("Seleccione etiqueta"))
         End Using
     End Sub
 
