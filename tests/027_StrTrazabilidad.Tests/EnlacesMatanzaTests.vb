@@ -68,7 +68,7 @@ Public Class EnlacesMatanzaTests
         End Using
     End Sub
 
-    ' The lots list: the agent filter (Lista > Instrucción SQL shows it); Selección > Generar registros de entrada en almacén makes
+    ' The lots list: the agent filter (its chooser lists the agents, Lista > Instrucción SQL shows it); Selección > Generar registros de entrada en almacén makes
     ' each animal's element once; Filtro actual > Exportar a archivo de texto runs the template
     ' asked on the lots listed.
     <Fact>
@@ -91,6 +91,7 @@ Public Class EnlacesMatanzaTests
                     Dim v = DirectCast(DirectCast(Base027.Ctl(lista, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView, GridView)
                     filas = v.RowCount
                     Base027.Clic(Base027.Ctl(lista, "InstruccionSqlMenuItem"))
+                    Base027.Clic(Base027.Ctl(lista, "BComercial"))
                     Base027.Pausa()
                     For vez = 1 To 2
                         v.SelectAll()
@@ -106,6 +107,7 @@ Public Class EnlacesMatanzaTests
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
             Assert.True(1 = filas, String.Join(" / ", b.Dialogos.Vistos))
             Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("C.Comercial='A42'"))
+            Assert.True(b.Dialogos.Vistos.Any(Function(x) x.StartsWith("Seleccione agente")), String.Join(" / ", b.Dialogos.Vistos))
             Assert.True("" <> idElem, String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal(idElem, b.Valor("SELECT IdElem FROM MV_PartidasLin WHERE Id=" & id))
             Assert.Equal("1", elementos)

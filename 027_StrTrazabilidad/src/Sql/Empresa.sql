@@ -1491,6 +1491,7 @@ CREATE TABLE PERSONAL (
     CH_REPARTIDOR bit,
     VEHICULO varchar(50),
     TIPO_ARTICULO varchar(20),
+    TELEFONO1 varchar(20),
     PRIMARY KEY (COD_PERSONAL)
 );
 
