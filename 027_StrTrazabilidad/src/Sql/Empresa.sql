@@ -2922,7 +2922,14 @@ CREATE TABLE TB_CABFACT (
     REF_FACTURA varchar(50),
     OBS_CAB text,
     OBS_PIE text,
-    OBS_CONSIGNATARIO text
+    OBS_CONSIGNATARIO text,
+    -- The accounts Doc.Fra.ColocarCuentas puts on the invoice and the posted mark that
+    -- Doc.Fra.Contabilidad.Exportar writes (FFrasLista's Contabilizar/Descontabilizar).
+    CUENTA_CONT varchar(20),
+    CUENTA_ART varchar(20),
+    CH_CONTA bit,
+    FECHA_CONTA datetime,
+    USUARIO_CONTA varchar(20)
 );
 
 CREATE TABLE TB_CABFACTC (
@@ -3025,7 +3032,14 @@ CREATE TABLE TB_CABFACTC (
     REF_FACTURA varchar(50),
     OBS_CAB text,
     OBS_PIE text,
-    OBS_CONSIGNATARIO text
+    OBS_CONSIGNATARIO text,
+    -- The accounts Doc.Fra.ColocarCuentas puts on the invoice and the posted mark that
+    -- Doc.Fra.Contabilidad.Exportar writes (FFrasLista's Contabilizar/Descontabilizar).
+    CUENTA_CONT varchar(20),
+    CUENTA_ART varchar(20),
+    CH_CONTA bit,
+    FECHA_CONTA datetime,
+    USUARIO_CONTA varchar(20)
 );
 
 CREATE TABLE TB_CABLIQ (
@@ -6017,6 +6031,10 @@ CREATE TABLE D_Tipos_Operacion (
     R_S varchar(1),
     LLEVA_IVA bit,
     LLEVA_RE bit,
+    -- The tax-return keys of the regime that the accounting file carries (Doc.Fra.Contabilidad.Exportar).
+    CLAVE_347 varchar(10),
+    CLAVE_349 varchar(10),
+    CLAVE_340 varchar(10),
     PRIMARY KEY (TipOp)
 );
 
@@ -6031,6 +6049,11 @@ CREATE TABLE D_Tipos_Iva (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
+    -- The VAT and surcharge accounts of each shipped regime ("CTA_IVA_"/"CTA_RE_" & regime, Doc.Fra.Contabilidad.Exportar).
+    CTA_IVA_VNAC varchar(20),
+    CTA_IVA_CNAC varchar(20),
+    CTA_RE_VNAC varchar(20),
+    CTA_RE_CNAC varchar(20),
     PRIMARY KEY (TipIva)
 );
 

@@ -21,6 +21,8 @@ Namespace StrTrazabilidad
                 TablaVto = Doc.Fra.Vencimientos.TablaV(EsCompra)
                 CoEstado.Items.AddRange({"Todas", "Provisionales", "Definitivas"})
                 CoEstado.SelectedIndex = 0
+                CoExportacion.Items.AddRange({"Todas", "Sin exportar", "Exportadas"})
+                CoExportacion.SelectedIndex = 0
                 _StrGrid = New DorraLor.XtraGridManager(GridControl1, _Sesion.Db, If(EsCompra, "StrT_FraC", "StrT_FraV"), "", "")
                 FormCargado = True
                 RehacerLista()
@@ -43,11 +45,17 @@ Namespace StrTrazabilidad
                 Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "COD_TERCERO", TTercero.Text, False, False, ";")
                 Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "TIPO_TERCERO", TTipoTercero.Text, False, False, ";")
                 Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "DEL_TERCERO", TCentro.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "DELEGACION", TDelegacion.Text, False, False, ";")
                 Sql &= _Sesion.Db.SQL.CondicionFechas("FECHA", TFecha_0.Text, TFecha_1.Text, True, False)
                 Sql &= _Sesion.Db.SQL.CondicionFechas("VENCIMIENTO_PREV", TFVencIni.Text, TFVencFin.Text, True, False)
                 Select Case CoEstado.SelectedIndex
                     Case 1 : Sql &= " AND ESTADO='P'"
                     Case 2 : Sql &= " AND ESTADO='D'"
+                End Select
+                ' The export mark is FECHA_EXP (Doc.Fra.EstaExportada).
+                Select Case CoExportacion.SelectedIndex
+                    Case 1 : Sql &= " AND FECHA_EXP IS NULL"
+                    Case 2 : Sql &= " AND FECHA_EXP IS NOT NULL"
                 End Select
                 Sql &= " ORDER BY FECHA,COD_FACTURA"
                 UltimaSql = Sql
@@ -78,7 +86,7 @@ Namespace StrTrazabilidad
             RehacerLista()
         End Sub
 
-        Private Sub CoEstado_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoEstado.SelectedIndexChanged
+        Private Sub CoEstado_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoEstado.SelectedIndexChanged, CoExportacion.SelectedIndexChanged
             RehacerLista()
         End Sub
 

@@ -232,6 +232,65 @@ Namespace StrTrazabilidad
             _ST.Core.Empresa.Delegaciones.Seleccionar(False, TDelegacion)
         End Sub
 
+        ' The branch typed: its name beside it, and the list of its invoices.
+        Private Sub TDelegacion_Leave(sender As Object, e As EventArgs) Handles TDelegacion.Leave
+            LDelega.Text = If(TDelegacion.Text = "", "", _ST.Core.Empresa.Delegaciones.DimeNombre_Y_Mas(TDelegacion.Text))
+            RehacerLista()
+        End Sub
+
+        ' The selected invoices written one after another to the accounting file in the format
+        ' asked (Doc.Fra.Contabilidad: 1 Contaplus, 2 KrFinances, 4 KrFinances 4), one entry each
+        ' from the number asked; each one written gets the posted mark (CH_CONTA).
+        Private Sub ContabilizarMenuItem_Click(sender As Object, e As EventArgs) Handles ContabilizarMenuItem.Click
+            Dim S() As String = Seleccion()
+            If S.Length = 0 Then Exit Sub
+            Dim Tipo As String = "1", Asiento As String = "1"
+            If Not StrInputBox("Formato (1 Contaplus, 2 KrFinances, 4 KrFinances 4)", Tipo, True, False, "", False, False, False, False) Then Exit Sub
+            If Not StrInputBox("Primer número de asiento", Asiento, True, False, "", False, False, False, False) Then Exit Sub
+            Dim Archivo As String = SW.Util.FormGuardarArchivo("Archivo de contabilidad a generar", "CONTABIF.TXT", "Archivos de texto|*.txt")
+            If Archivo = "" Then Exit Sub
+            Dim FLista As New SW.FListaMensajes
+            Dim N As Integer = CInt(Asiento), T As Integer = CInt(Tipo)
+            Dim FreeF As Integer = FreeFile()
+            FileOpen(FreeF, Archivo, OpenMode.Append)
+            Try
+                For Each Cod In S
+                    If Doc.Fra.Contabilidad.Exportar(FreeF, TablaCab, Cod, N, T, FLista) Then N += 1
+                Next
+            Finally
+                FileClose(FreeF)
+            End Try
+            If FLista.TextoLineas() <> "" Then FLista.Show()
+            RehacerLista()
+        End Sub
+
+        ' The posted mark taken off the selection (or the invoice in focus), so it can be posted again.
+        Private Sub DescontabilizarMenuItem_Click(sender As Object, e As EventArgs) Handles DescontabilizarMenuItem.Click, DescontabilizarToolStripMenuItem.Click
+            Dim S() As String = If(sender Is DescontabilizarToolStripMenuItem, {Actual()}, Seleccion())
+            If S.Length = 0 OrElse S(0) = "" OrElse MsgBox("¿Descontabilizar " & S.Length & " facturas?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+            For Each Cod In S
+                _Sesion.Db.EjecutarSqlParametros("UPDATE " & TablaCab & " SET CH_CONTA=0,FECHA_CONTA=NULL,USUARIO_CONTA=NULL WHERE COD_FACTURA={0}", {Cod})
+            Next
+            RehacerLista()
+        End Sub
+
+        ' The selected invoices moved (Doc.Fra.Mover: header, lines, summary and details) to the
+        ' same tables of the company chosen, and taken out of this one.
+        Private Sub MoverAOtrasTablasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MoverAOtrasTablasToolStripMenuItem.Click
+            Dim S() As String = Seleccion()
+            If S.Length = 0 Then Exit Sub
+            Dim Empresa As String = _ST.Empresa.DimeEmpresa(FEmpresaSeleccionar.AccionesSeleccionEmpresa.TraspasarDatos, "Empresa de destino")
+            If Empresa = "" Then Exit Sub
+            If Empresa = _ST.Core.Sistema.Empresa.Codigo Then MsgBox("La empresa de destino es la actual") : Exit Sub
+            If MsgBox("¿Mover " & S.Length & " facturas a la empresa " & Empresa & "?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+            Dim Db As New SW.__DB(SL.__DB.TiposConexion.AccesoDirecto, _ST.Core.Sistema.Empresa.Conexion(Empresa), Empresa, Nothing, "", "", 45, Empresa)
+            If Not Db.Conectar Then MsgBox("Error conectando empresa:" & Empresa) : Exit Sub
+            For Each Cod In S
+                If Not Doc.Fra.Mover(_Sesion.Db, Db, Cod, EsCompra, True) Then MsgBox("No se pudo mover la factura " & Cod) : Exit For
+            Next
+            RehacerLista()
+        End Sub
+
         Private Sub TFormaPago_DoubleClick(sender As Object, e As EventArgs) Handles TFormaPago.DoubleClick
             Datos.FormasPago.Seleccionar(TFormaPago)
         End Sub
