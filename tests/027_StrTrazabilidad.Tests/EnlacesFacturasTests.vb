@@ -81,4 +81,67 @@ Public Class EnlacesFacturasTests
         End Using
     End Sub
 
+    ' Mover a otras tablas: the current company is refused as the target; to a second company
+    ' (Empresa2, made from the shipped scripts) the invoice goes with its lines and leaves this one.
+    <Fact>
+    Public Sub MoverAOtraEmpresa_LaFacturaPasaConSusLineas()
+        Using b As New Base027
+            Dim sql = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "027_StrTrazabilidad", "src", "Sql"))
+            Base027.Crear(sql, "Empresa2", "Empresa.sql")
+            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM T_Empresas WHERE Empresa='EMP2'", False)
+            b.ST.Core.dbComunes.EjecutarSql("INSERT INTO T_Empresas (Empresa, Nombre, Orden, Conexion, DelegacionDefecto, MonedaDefecto) VALUES ('EMP2', 'Empresa 2', 2, 'server=(local);database=Empresa2', '01', 'EUR')", False)
+            Dim fra = ""
+            Dim l = Lista(b, "CMOV", fra)
+            Dim elegir = Function(empresa As String) New Action(Of Form)(Sub(f)
+                                                                            Dim lv = CerradorDialogos.Todos(f).OfType(Of ListView).First
+                                                                            lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = empresa).Selected = True
+                                                                            Base027.Clic(f.AcceptButton)
+                                                                        End Sub)
+            b.Dialogos.Respuesta = DialogResult.Yes
+            b.Dialogos.Acciones("FEmpresaSeleccionar") = elegir("EMP1")
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "MoverAOtrasTablasToolStripMenuItem"))
+            Base027.Pausa()
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("La empresa de destino es la actual"))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Dim lineas = b.Valor("SELECT COUNT(*) FROM TB_LINFACT WHERE COD_FACTURA='" & fra & "'")
+            b.Dialogos.Acciones("FEmpresaSeleccionar") = elegir("EMP2")
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "MoverAOtrasTablasToolStripMenuItem"))
+            Base027.Pausa()
+            Dim destino As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            Assert.Equal("1|" & lineas, SL.__DB.__A_Texto(destino.DimeValorCampo("SELECT CAST((SELECT COUNT(*) FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "') AS VARCHAR)+'|'+CAST((SELECT COUNT(*) FROM TB_LINFACT WHERE COD_FACTURA='" & fra & "') AS VARCHAR)")))
+            destino.Conexion.Close()
+            Assert.Equal("0|0", b.Valor("SELECT CAST((SELECT COUNT(*) FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "') AS VARCHAR)+'|'+CAST((SELECT COUNT(*) FROM TB_LINFACT WHERE COD_FACTURA='" & fra & "') AS VARCHAR)"))
+            Assert.Equal(0, DirectCast(Base027.Ctl(l, "GridView1"), GridView).RowCount)
+            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM T_Empresas WHERE Empresa='EMP2'", False)
+        End Using
+    End Sub
+
+    ' The Exportación box keeps the invoices with or without the export mark; the branch typed
+    ' shows its name and keeps its invoices.
+    <Fact>
+    Public Sub FiltrosExportacionYDelegacion()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = Lista(b, "CFIL", fra)
+            Dim g = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
+            Dim exp = DirectCast(Base027.Ctl(l, "CoExportacion"), ComboBox)
+            b.Sql("UPDATE TB_CABFACT SET FECHA_EXP=GETDATE() WHERE COD_FACTURA='" & fra & "'")
+            exp.SelectedIndex = 1
+            Assert.Equal(0, g.RowCount)
+            exp.SelectedIndex = 2
+            Assert.Equal(1, g.RowCount)
+            Dim del = DirectCast(Base027.Ctl(l, "TDelegacion"), TextBox)
+            del.Text = b.Valor("SELECT DELEGACION FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'")
+            Base027.Llamar(l, "TDelegacion_Leave", del, EventArgs.Empty)
+            Assert.Equal(b.Valor("SELECT Nombre_Delega FROM TB_DELEGACIONES WHERE Delegacion='" & del.Text & "'"), DirectCast(Base027.Ctl(l, "LDelega"), Label).Text)
+            Assert.NotEqual("", DirectCast(Base027.Ctl(l, "LDelega"), Label).Text)
+            Assert.Equal(1, g.RowCount)
+            del.Text = "99"
+            Base027.Llamar(l, "TDelegacion_Leave", del, EventArgs.Empty)
+            Assert.Equal(0, g.RowCount)
+        End Using
+    End Sub
+
 End Class
