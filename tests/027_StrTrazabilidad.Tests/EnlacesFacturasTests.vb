@@ -144,4 +144,20 @@ Public Class EnlacesFacturasTests
         End Using
     End Sub
 
+    ' The links panel, opened as its collapse button does, shows the links of the invoice in focus.
+    <Fact>
+    Public Sub PanelDeVinculos_MuestraLosDeLaFacturaActual()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = Lista(b, "CVIN", fra)
+            DirectCast(Base027.Ctl(l, "GridView1"), GridView).FocusedRowHandle = 0
+            Dim sc = DirectCast(Base027.Ctl(l, "SplitCCabVinculos"), DevExpress.XtraEditors.SplitContainerControl)
+            Assert.Equal(0, sc.Panel2.Controls.Count)
+            sc.Collapsed = False
+            Base027.Pausa()
+            Assert.NotEqual(0, sc.Panel2.Controls.Count)
+            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("Exception"))
+        End Using
+    End Sub
+
 End Class

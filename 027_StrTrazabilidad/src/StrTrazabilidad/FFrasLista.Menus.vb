@@ -232,6 +232,12 @@ Namespace StrTrazabilidad
             _ST.Core.Empresa.Delegaciones.Seleccionar(False, TDelegacion)
         End Sub
 
+        ' The links (vínculos) of the invoice in focus, in the right panel while it is open, as the
+        ' delivery-note lists show theirs.
+        Private Sub SplitCCabVinculos_SplitGroupPanelCollapsed(sender As Object, e As EventArgs) Handles SplitCCabVinculos.SplitGroupPanelCollapsed, GridView1.FocusedRowChanged
+            If FormCargado AndAlso Not SplitCCabVinculos.Collapsed Then _ST.Core.Empresa.Docs.RefrescarVinculos(SplitCCabVinculos, _StrGrid, If(EsCompra, _ST.Core.Empresa.Docs.FraC, _ST.Core.Empresa.Docs.FraV))
+        End Sub
+
         ' The branch typed: its name beside it, and the list of its invoices.
         Private Sub TDelegacion_Leave(sender As Object, e As EventArgs) Handles TDelegacion.Leave
             LDelega.Text = If(TDelegacion.Text = "", "", _ST.Core.Empresa.Delegaciones.DimeNombre_Y_Mas(TDelegacion.Text))
