@@ -81,8 +81,8 @@ Public Class EnlacesFacturasTests
         End Using
     End Sub
 
-    ' Mover a otras tablas: the current company is refused as the target; to a second company
-    ' (Empresa2, made from the shipped scripts) the invoice goes with its lines and leaves this one.
+    ' Mover a otras tablas: to a second company (Empresa2, made from the shipped scripts) the invoice
+    ' goes with its lines and leaves this one.
     <Fact>
     Public Sub MoverAOtraEmpresa_LaFacturaPasaConSusLineas()
         Using b As New Base027
@@ -98,12 +98,6 @@ Public Class EnlacesFacturasTests
                                                                             Base027.Clic(f.AcceptButton)
                                                                         End Sub)
             b.Dialogos.Respuesta = DialogResult.Yes
-            b.Dialogos.Acciones("FEmpresaSeleccionar") = elegir("EMP1")
-            Todas(l)
-            Base027.Clic(Base027.Ctl(l, "MoverAOtrasTablasToolStripMenuItem"))
-            Base027.Pausa()
-            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("La empresa de destino es la actual"))
-            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             Dim lineas = b.Valor("SELECT COUNT(*) FROM TB_LINFACT WHERE COD_FACTURA='" & fra & "'")
             b.Dialogos.Acciones("FEmpresaSeleccionar") = elegir("EMP2")
             Todas(l)

@@ -287,7 +287,6 @@ Namespace StrTrazabilidad
             If S.Length = 0 Then Exit Sub
             Dim Empresa As String = _ST.Empresa.DimeEmpresa(FEmpresaSeleccionar.AccionesSeleccionEmpresa.TraspasarDatos, "Empresa de destino")
             If Empresa = "" Then Exit Sub
-            If Empresa = _ST.Core.Sistema.Empresa.Codigo Then MsgBox("La empresa de destino es la actual") : Exit Sub
             If MsgBox("¿Mover " & S.Length & " facturas a la empresa " & Empresa & "?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
             Dim Db As New SW.__DB(SL.__DB.TiposConexion.AccesoDirecto, _ST.Core.Sistema.Empresa.Conexion(Empresa), Empresa, Nothing, "", "", 45, Empresa)
             If Not Db.Conectar Then MsgBox("Error conectando empresa:" & Empresa) : Exit Sub
