@@ -1341,6 +1341,16 @@ CREATE TABLE MV_ClasificacionInterna (
     PRIMARY KEY (Tipo, Codigo)
 );
 
+CREATE TABLE MV_Precios (
+    Tipo varchar(15) NOT NULL,
+    Clasificacion varchar(10) NOT NULL,
+    Especial bit NOT NULL,
+    PesoHasta float NOT NULL,
+    Precio float,
+    ClasifInterna varchar(5),
+    PRIMARY KEY (Tipo, Clasificacion, Especial, PesoHasta)
+);
+
 CREATE TABLE MV_ClasifGrasa (
     Tipo varchar(15) NOT NULL,
     Codigo varchar(5) NOT NULL,
@@ -1491,6 +1501,7 @@ CREATE TABLE PERSONAL (
     CH_REPARTIDOR bit,
     VEHICULO varchar(50),
     TIPO_ARTICULO varchar(20),
+    TELEFONO1 varchar(20),
     PRIMARY KEY (COD_PERSONAL)
 );
 
@@ -2922,7 +2933,14 @@ CREATE TABLE TB_CABFACT (
     REF_FACTURA varchar(50),
     OBS_CAB text,
     OBS_PIE text,
-    OBS_CONSIGNATARIO text
+    OBS_CONSIGNATARIO text,
+    -- The accounts Doc.Fra.ColocarCuentas puts on the invoice and the posted mark that
+    -- Doc.Fra.Contabilidad.Exportar writes (FFrasLista's Contabilizar/Descontabilizar).
+    CUENTA_CONT varchar(20),
+    CUENTA_ART varchar(20),
+    CH_CONTA bit,
+    FECHA_CONTA datetime,
+    USUARIO_CONTA varchar(20)
 );
 
 CREATE TABLE TB_CABFACTC (
@@ -3025,7 +3043,14 @@ CREATE TABLE TB_CABFACTC (
     REF_FACTURA varchar(50),
     OBS_CAB text,
     OBS_PIE text,
-    OBS_CONSIGNATARIO text
+    OBS_CONSIGNATARIO text,
+    -- The accounts Doc.Fra.ColocarCuentas puts on the invoice and the posted mark that
+    -- Doc.Fra.Contabilidad.Exportar writes (FFrasLista's Contabilizar/Descontabilizar).
+    CUENTA_CONT varchar(20),
+    CUENTA_ART varchar(20),
+    CH_CONTA bit,
+    FECHA_CONTA datetime,
+    USUARIO_CONTA varchar(20)
 );
 
 CREATE TABLE TB_CABLIQ (
@@ -5918,6 +5943,16 @@ SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_TERC_TIPO
 UNION
 SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_CENTROS_TIPO;
 
+-- The suppliers and the customers as 028's third-party lookups read them (Terceros.DimeTercero):
+-- a party with a type of that kind (its own or a centre's); EMPRESA NULL = shared by every company.
+CREATE VIEW V_Proveedores AS
+SELECT T.*, NULL AS EMPRESA FROM TB_TERCEROS T
+WHERE T.COD_TIPO_P IS NOT NULL OR T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'P');
+
+CREATE VIEW V_Clientes AS
+SELECT T.*, NULL AS EMPRESA FROM TB_TERCEROS T
+WHERE T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'C');
+
 -- The owner of each deposit document (the deposit's exit lists its elements by owner): the
 -- owner it was handed to (CodPropietario) once there is one, else the document's party.
 CREATE VIEW TB_DEPO_CAB_PROP AS
@@ -6017,6 +6052,10 @@ CREATE TABLE D_Tipos_Operacion (
     R_S varchar(1),
     LLEVA_IVA bit,
     LLEVA_RE bit,
+    -- The tax-return keys of the regime that the accounting file carries (Doc.Fra.Contabilidad.Exportar).
+    CLAVE_347 varchar(10),
+    CLAVE_349 varchar(10),
+    CLAVE_340 varchar(10),
     PRIMARY KEY (TipOp)
 );
 
@@ -6031,6 +6070,11 @@ CREATE TABLE D_Tipos_Iva (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
+    -- The VAT and surcharge accounts of each shipped regime ("CTA_IVA_"/"CTA_RE_" & regime, Doc.Fra.Contabilidad.Exportar).
+    CTA_IVA_VNAC varchar(20),
+    CTA_IVA_CNAC varchar(20),
+    CTA_RE_VNAC varchar(20),
+    CTA_RE_CNAC varchar(20),
     PRIMARY KEY (TipIva)
 );
 
