@@ -37,7 +37,7 @@ Namespace StrTrazabilidad
             Recalcular()
         End Sub
 
-        Private Sub EditarCabeceraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarCabeceraToolStripMenuItem.Click
+        Private Sub EditarCabeceraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarCabeceraToolStripMenuItem.Click, BEditarCabecera.Click
             If CodFra = "" Then Exit Sub
             StrT.Doc.Fra.EditarCamposCabecera(CodFra, EsCompra)
             RellenaFRA()

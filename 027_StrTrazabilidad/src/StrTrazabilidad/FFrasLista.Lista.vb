@@ -51,7 +51,7 @@ Namespace StrTrazabilidad
                 End Select
                 Sql &= " ORDER BY FECHA,COD_FACTURA"
                 UltimaSql = Sql
-                If Not _StrGrid.RellenaLista(Sql) Then
+                If Not _StrGrid.RellenaLista(SqlListado(Sql)) Then
                     If _StrGrid.ErrorEx IsNot Nothing Then MsgBox(_StrGrid.ErrorEx.ToString)
                     Return False
                 End If
