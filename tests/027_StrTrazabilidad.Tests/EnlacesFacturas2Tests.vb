@@ -54,6 +54,7 @@ Public Class EnlacesFacturas2Tests
             Assert.Equal("C", DirectCast(t, StrTrazabilidad.FTercerosLista)._TipoBasico)
             Dim s = DirectCast(Base027.Ctl(l, "SplitCCabVinculos"), DevExpress.XtraEditors.SplitContainerControl)
             s.Collapsed = False
+            s.Panel2.Controls.Clear()
             g.ClearSelection()
             g.SelectRow(0)
             Base027.Pausa()
