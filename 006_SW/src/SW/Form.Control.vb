@@ -255,12 +255,12 @@ Namespace SW.Form
                 Return CType(combo.Properties.Items, IList)
             End Function
 
-            ''' <summary>The code of the chosen item (its text up to the first space), or porDefecto when none.</summary>
+            ''' <summary>The code of the chosen item (its text up to the first space, without the colon of a listing's "Code: Name"), or porDefecto when none.</summary>
             Public Shared Function CodigoSeleccionado(combo As Object, Optional porDefecto As String = "") As String
                 If combo Is Nothing Then Return porDefecto
                 Dim t As String = Convert.ToString(combo.Text)
                 If String.IsNullOrWhiteSpace(t) Then Return porDefecto
-                Return SL.Datos.VCad(t.Trim, " ")
+                Return SL.Datos.VCad(t.Trim, " ").TrimEnd(":"c)
             End Function
 
             ''' <summary>

@@ -12,10 +12,6 @@ Namespace StrTrazabilidad
             If F.EditarRegistro(_Sesion.Db, "SELECT * FROM " & TablaLin & " WHERE " & StrT.Doc.Fra.Condicion(CodFra) & " AND NUM_LINEA=" & CInt(Id), "Línea " & Id & " de la factura " & CodFra) Then Recalcular()
         End Sub
 
-        Private Sub FFra_KeyDownF5(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-            If e.KeyCode = Keys.F5 AndAlso BEditar.Visible Then BEditar.PerformClick()
-        End Sub
-
     End Class
 
 End Namespace

@@ -55,12 +55,14 @@ Namespace StrTrazabilidad
             If TTercero.Text <> "" Then TTercero_Leave(TTercero, EventArgs.Empty)
         End Sub
 
-        ' F4 enters the lines (or a new one once they are shown), F6 deletes the line in focus; the
-        ' form gets the keys first (KeyPreview).
+        ' F4 enters the lines (or a new one once they are shown), F5 edits and F6 deletes the line in
+        ' focus; the form gets the keys first (KeyPreview).
         Private Sub FFra_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
             Select Case e.KeyCode
                 Case Keys.F4
                     If BLineas.Visible Then BLineas.PerformClick() Else BNuevaLinea.PerformClick()
+                Case Keys.F5
+                    If BEditar.Visible Then BEditar.PerformClick()
                 Case Keys.F6
                     If BBorrarLinea.Visible Then BBorrarLinea.PerformClick()
             End Select

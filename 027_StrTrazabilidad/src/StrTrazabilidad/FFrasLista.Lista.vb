@@ -23,6 +23,8 @@ Namespace StrTrazabilidad
                 CoEstado.SelectedIndex = 0
                 CoExportacion.Items.AddRange({"Todas", "Sin exportar", "Exportadas"})
                 CoExportacion.SelectedIndex = 0
+                Dim L As New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados, CoLista, If(EsCompra, CalriRia.__Core.__Herramientas.__Listados.Tipos.FraC, CalriRia.__Core.__Herramientas.__Listados.Tipos.FraV),
+                                                                                InformesMenuItem, AddressOf CorrigeSqlListado)
                 _StrGrid = New DorraLor.XtraGridManager(GridControl1, _Sesion.Db, If(EsCompra, "StrT_FraC", "StrT_FraV"), "", "")
                 FormCargado = True
                 RehacerLista()

@@ -2,9 +2,8 @@ Imports StrTrazabilidad.StrT
 
 Namespace StrTrazabilidad
 
-    ' FFrasLista's Mantenimiento menu (the articles and third parties lists), the listings of
-    ' the invoices (D_Listados of type FraV/FraC) in the Listado combo and the Informes menu, and
-    ' the links of the invoice in focus in the right panel while it is open.
+    ' FFrasLista's Mantenimiento menu (the articles and third parties lists) and the listings of
+    ' the invoices (D_Listados of type FraV/FraC) in the Listado combo and the Informes menu.
     Partial Class FFrasLista
 
         Private Sub ArticulosMenuItem_Click(sender As Object, e As EventArgs) Handles ArticulosMenuItem.Click
@@ -13,11 +12,6 @@ Namespace StrTrazabilidad
 
         Private Sub TercerosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TercerosToolStripMenuItem.Click
             Datos.Terceros.PantallaLista(MdiParent, If(EsCompra, "P", "C"), False)
-        End Sub
-
-        Private Sub FFrasLista_Listados(sender As Object, e As EventArgs) Handles Me.Load
-            Dim L As New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados, CoLista, If(EsCompra, CalriRia.__Core.__Herramientas.__Listados.Tipos.FraC, CalriRia.__Core.__Herramientas.__Listados.Tipos.FraV),
-                                                                            InformesMenuItem, AddressOf CorrigeSqlListado)
         End Sub
 
         Private Sub CoLista_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoLista.SelectedIndexChanged
@@ -44,10 +38,6 @@ Namespace StrTrazabilidad
             _StrGrid.PonFormato(Formatos_DS)
             Return True
         End Function
-
-        Private Sub GridView1_SelectionChanged(sender As Object, e As DevExpress.Data.SelectionChangedEventArgs) Handles GridView1.SelectionChanged
-            If Not SplitCCabVinculos.Collapsed Then _ST.Core.Empresa.Docs.RefrescarVinculos(SplitCCabVinculos, _StrGrid, If(EsCompra, _ST.Core.Empresa.Docs.FraC, _ST.Core.Empresa.Docs.FraV))
-        End Sub
 
     End Class
 

@@ -234,7 +234,7 @@ Namespace StrTrazabilidad
 
         ' The links (vínculos) of the invoice in focus, in the right panel while it is open, as the
         ' delivery-note lists show theirs.
-        Private Sub SplitCCabVinculos_SplitGroupPanelCollapsed(sender As Object, e As EventArgs) Handles SplitCCabVinculos.SplitGroupPanelCollapsed, GridView1.FocusedRowChanged
+        Private Sub SplitCCabVinculos_SplitGroupPanelCollapsed(sender As Object, e As EventArgs) Handles SplitCCabVinculos.SplitGroupPanelCollapsed, GridView1.SelectionChanged
             If FormCargado AndAlso Not SplitCCabVinculos.Collapsed Then _ST.Core.Empresa.Docs.RefrescarVinculos(SplitCCabVinculos, _StrGrid, If(EsCompra, _ST.Core.Empresa.Docs.FraC, _ST.Core.Empresa.Docs.FraV))
         End Sub
 
