@@ -1,0 +1,29 @@
+Namespace StrTrazabilidad
+
+    ' What the first commit's FMatVPartidaLinea joins to nothing on the animal's article and country
+    ' of birth: the article chooser (F12 in its box clicks it), the names beside the codes, and the
+    ' age classes offered for the country, as the Load fills them.
+    Partial Public Class FMatVPartidaLinea
+
+        Private Sub BCodArticulo_Click(sender As Object, e As EventArgs) Handles BCodArticulo.Click
+            StrT.Datos.Articulos.Seleccionar(TCodArticulo, False, "", "", False, "COD_ARTICULO,NOMBRE", "COD_ARTICULO,NOMBRE", "COD_ARTICULO", False)
+            TCodArticulo_Leave(Nothing, Nothing)
+        End Sub
+
+        ''' <summary>Clears the stale article name while typing; Leave fills it again.</summary>
+        Private Sub TCodArticulo_TextChanged(sender As Object, e As EventArgs) Handles TCodArticulo.TextChanged
+            LArticulo.Text = ""
+        End Sub
+
+        Private Sub TPaisOri_Leave(sender As Object, e As EventArgs) Handles TPaisOri.Leave
+            ColocaPaisOri()
+        End Sub
+
+        ''' <summary>The age classes of the country of birth and those of no country (MV_ClasifEdad).</summary>
+        Private Sub TPaisOri_TextChanged(sender As Object, e As EventArgs) Handles TPaisOri.TextChanged
+            StrT.Doc.MatV.Clasificacion.Edad.RellenarCombo(CoClasifEdad, "VACUNO", TPaisOri.Text)
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,71 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' Issue 32, cattle forms: the animal's article and country of birth on its card (FMatVPartidaLinea),
+' the lots list's preview and chosen listing (FMatVPartidas), opened as the lot screens open them.
+Public Class EnlacesMatanza2Tests
+
+    ' A pending lot of farmer G36 with one animal born in the given country.
+    Private Shared Function Partida(b As Base027, paisOri As String) As String
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='G36'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE) VALUES ('G36', 'Ganadero 36')")
+        b.Sql("INSERT INTO MV_Partidas (Empresa, Delegacion, Fecha, CodTercero, Estado) VALUES ('EMP1', '01', '" & Today.ToString("yyyy-MM-dd") & "', 'G36', 'P')")
+        Dim id = b.Valor("SELECT MAX(Id) FROM MV_Partidas WHERE CodTercero='G36'")
+        b.Sql("INSERT INTO MV_PartidasLin (Id, Linea, Crotal, Sexo, PaisOri) VALUES (" & id & ", 1, 'ES360000001', 'M', '" & paisOri & "')")
+        Return id
+    End Function
+
+    ' The control's own event, as the user raises it (leaving the box).
+    Private Shared Sub Dejar(c As Control)
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Elementos(co As ComboBox) As String
+        Return String.Join(",", co.Items.Cast(Of Object).Select(Function(i) i.ToString).Where(Function(s) s.StartsWith("9")))
+    End Function
+
+    ' The age classes offered follow the country of birth (the line's, then the one typed); leaving
+    ' the box names the country; "..." chooses the article and names it, typing another code clears
+    ' the stale name.
+    <Fact>
+    Public Sub LineaDePartida_ClasesDeEdadDelPais_NombreDelPais_YArticulo()
+        Using b As New Base027
+            Dim id = Partida(b, "FR")
+            b.Sql("DELETE FROM MV_ClasifEdad WHERE Tipo='VACUNO' AND Linea IN (91, 92, 93)")
+            b.Sql("INSERT INTO MV_ClasifEdad (Tipo, Linea, Codigo, Nombre) VALUES ('VACUNO', 91, 'J', 'Joven')")
+            b.Sql("INSERT INTO MV_ClasifEdad (Tipo, Linea, Codigo, Nombre, Pais) VALUES ('VACUNO', 92, 'F', 'Francia', 'FR')")
+            b.Sql("INSERT INTO MV_ClasifEdad (Tipo, Linea, Codigo, Nombre, Pais) VALUES ('VACUNO', 93, 'E', 'España', 'ES')")
+            Dim sistema As SL.__DB = b.ST.Core.Conexion.Db(NorsaNia.__Conexion.BasesDeDatos.Config)
+            sistema.EjecutarSql("DELETE FROM L_Paises WHERE Pais='Z6'", False)
+            sistema.EjecutarSql("INSERT INTO L_Paises (Pais, Nombre) VALUES ('Z6', 'Pais 36')", False)
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='AV36'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('AV36', 'Vaca 36', 0)")
+            b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                    DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "AV36"
+                                                    Base027.Llamar(s, "Aceptar")
+                                                    s.DialogResult = DialogResult.OK
+                                                End Sub
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatVPartidaLinea") =
+                Sub(l)
+                    Dim co = DirectCast(Base027.Ctl(l, "CoClasifEdad"), ComboBox)
+                    Dim pais = DirectCast(Base027.Ctl(l, "TPaisOri"), TextBox)
+                    vistos.Add(Elementos(co))
+                    pais.Text = "ES"
+                    vistos.Add(Elementos(co))
+                    pais.Text = "Z6"
+                    Dejar(pais)
+                    vistos.Add(DirectCast(Base027.Ctl(l, "LPaisOri"), Label).Text)
+                    Base027.Clic(Base027.Ctl(l, "BCodArticulo"))
+                    Dim art = DirectCast(Base027.Ctl(l, "TCodArticulo"), TextBox)
+                    vistos.Add(art.Text & "|" & DirectCast(Base027.Ctl(l, "LArticulo"), Label).Text)
+                    art.Text = "AV3"
+                    vistos.Add(DirectCast(Base027.Ctl(l, "LArticulo"), Label).Text)
+                    l.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
+            Assert.Equal({"91-J,92-F", "91-J,93-E", "Pais 36", "AV36|Vaca 36", ""}, vistos.ToArray)
+        End Using
+    End Sub
+
+End Class
