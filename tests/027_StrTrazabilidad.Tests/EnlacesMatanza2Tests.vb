@@ -68,4 +68,45 @@ Public Class EnlacesMatanza2Tests
         End Using
     End Sub
 
+    ' Lots list: a saved listing of type MatV chosen in CoLista lists the lots in the filter through
+    ' its own SQL (and the blank choice the lots again); Vista previa shows the lot in focus in the
+    ' lot's report format (MV_Partida_FmtImpr).
+    <Fact>
+    Public Sub Partidas_ListadoElegido_YVistaPreviaDeLaActual()
+        Using b As New Base027
+            Dim id = Partida(b, "ES")
+            b.Sql("UPDATE MV_Partidas SET Guia='GUIA-36' WHERE Id=" & id)
+            b.Sql("DELETE FROM D_Listados WHERE Codigo='MV36'")
+            b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, Orden, ISql) VALUES ('MV36', 'Guias', 'MatV', 1, 'SELECT C.Id, C.Guia AS GuiaLote FROM {C} C{WFiltro} ORDER BY C.Id')")
+            Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+            For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+                b.Sql("DELETE FROM " & t & " WHERE INFORME='MVP36'")
+            Next
+            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('MVP36', 'Partida', 'Matanza', 1, 0, 0, 1, 1, 'DX')")
+            b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('MVP36', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'C.ID,C.GUIA', 'MV_Partidas C', 'C.ID', 1)")
+            b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('MVP36', 1, 1, 1, 'C', 'GUIA', 1, 0, 0, 0)")
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MV_Partida_FmtImpr'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MV_Partida_FmtImpr', 'MVP36', '*', '*', '*')")
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatVPartidas") =
+                Sub(lista)
+                    Dim v = DirectCast(DirectCast(Base027.Ctl(lista, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "G36"
+                    Dim co = DirectCast(Base027.Ctl(lista, "CoLista"), ComboBox)
+                    co.SelectedIndex = co.Items.IndexOf("MV36: Guias")
+                    vistos.Add(v.RowCount & "|" & v.GetRowCellValue(0, "GuiaLote").ToString)
+                    co.SelectedIndex = 0
+                    vistos.Add(v.RowCount & "|" & v.GetRowCellValue(0, "Animales").ToString)
+                    v.FocusedRowHandle = 0
+                    Dim antes = b.Dialogos.Vistos.Count
+                    Base027.Clic(Base027.Ctl(lista, "TSB_VistaPrevia"))
+                    Base027.Pausa(500)
+                    vistos.AddRange(b.Dialogos.Vistos.Skip(antes))
+                    lista.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
+            Assert.True(vistos.Count = 3 AndAlso vistos(0) = "1|GUIA-36" AndAlso vistos(1) = "1|1" AndAlso vistos(2).Contains("revi"), String.Join(" / ", vistos))
+        End Using
+    End Sub
+
 End Class

@@ -6061,6 +6061,29 @@ CREATE TABLE D_Corresp_Iva (
     FECHA_CAMBIO datetime
 );
 
+-- The listings of the lists' CoLista and Informes menus (NorsaNia.__Listados on the company
+-- database; fields as LorvaRaConfiguracion creates D_Listados).
+CREATE TABLE D_Listados (
+    Codigo varchar(10) NOT NULL,
+    Nombre varchar(50),
+    Tipo varchar(10),
+    Usuario varchar(20),
+    Perfil varchar(20),
+    NuevaPantalla bit,
+    TablaDinamica bit,
+    ISql text,
+    Formatos text,
+    Orden int,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (Codigo)
+);
+
 -- The user profiles as FrmOperaciones reads them (028: __Sistema.__Perfiles on the company database).
 DROP TABLE IF EXISTS S_Perfiles;
 CREATE TABLE S_Perfiles (

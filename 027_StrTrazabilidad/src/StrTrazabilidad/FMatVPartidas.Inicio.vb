@@ -9,6 +9,7 @@ Namespace StrTrazabilidad
         ''' </summary>
         Private Sub FMatVPartidas_Load(sender As Object, e As EventArgs) Handles Me.Load
             _StrGrid = New DorraLor.XtraGridManager(GridControl1, _Sesion.Db, "StrT_MatV_Partidas")
+            Dim Listado As New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados, CoLista, CalriRia.__Core.__Herramientas.__Listados.Tipos.MatV, InformesMenuItem, AddressOf CorrigeSqlListado)
             RellenaLista()
             _FormCargado = True
         End Sub
@@ -16,11 +17,14 @@ Namespace StrTrazabilidad
         Private Function RellenaLista() As Boolean
             Try
                 Dim q = _Sesion.Db.SQL
-                Dim Sql As String = "SELECT C.Id,C.Serie,C.Numero,C.Fecha,C.CodTercero,C.Guia,C.Explotacion,C.Estado," &
-                    "(SELECT COUNT(*) FROM MV_PartidasLin L WHERE L.Id=C.Id) AS Animales FROM MV_Partidas C WHERE C.FechaAnulacion IS NULL"
-                Sql &= q.CondicionFechas("C.Fecha", TFechaDesde.Text, TFechaHasta.Text)
-                If TTercero.Text <> "" Then Sql &= " AND C.CodTercero=" & q.PonComillas(TTercero.Text)
-                _StrGrid.RellenaLista(Sql & " ORDER BY C.Id")
+                Dim Filtro As String = "C.FechaAnulacion IS NULL" & q.CondicionFechas("C.Fecha", TFechaDesde.Text, TFechaHasta.Text)
+                If TTercero.Text <> "" Then Filtro &= " AND C.CodTercero=" & q.PonComillas(TTercero.Text)
+                ' The listing chosen in CoLista, else the lots with their animals.
+                Dim Sql As String = SqlListado(Filtro)
+                If Sql = "" Then Sql = "SELECT C.Id,C.Serie,C.Numero,C.Fecha,C.CodTercero,C.Guia,C.Explotacion,C.Estado," &
+                    "(SELECT COUNT(*) FROM MV_PartidasLin L WHERE L.Id=C.Id) AS Animales FROM MV_Partidas C WHERE " & Filtro & " ORDER BY C.Id"
+                _UltimaSql = Sql
+                _StrGrid.RellenaLista(_UltimaSql)
                 LNRegistros.Text = _StrGrid.GridV.RowCount.ToString
                 Return True
             Catch ex As Exception
