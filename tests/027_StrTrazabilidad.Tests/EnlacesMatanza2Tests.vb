@@ -26,7 +26,7 @@ Public Class EnlacesMatanza2Tests
 
     ' The age classes offered follow the country of birth (the line's, then the one typed); leaving
     ' the box names the country; "..." chooses the article and names it, typing another code clears
-    ' the stale name.
+    ' the stale name; the reading box saves the line on the second reading of a code.
     <Fact>
     Public Sub LineaDePartida_ClasesDeEdadDelPais_NombreDelPais_YArticulo()
         Using b As New Base027
@@ -61,16 +61,23 @@ Public Class EnlacesMatanza2Tests
                     vistos.Add(art.Text & "|" & DirectCast(Base027.Ctl(l, "LArticulo"), Label).Text)
                     art.Text = "AV3"
                     vistos.Add(DirectCast(Base027.Ctl(l, "LArticulo"), Label).Text)
+                    ' A code read once is kept; the same code read again saves the line (as F3).
+                    Dim lectura = DirectCast(Base027.Ctl(l, "TCodigo"), TextBox)
+                    For Each codigo In {"L1", "L2", "L2"}
+                        lectura.Text = codigo
+                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lectura, {New KeyEventArgs(Keys.Enter)})
+                        vistos.Add(b.Valor("SELECT PaisOri || '|' || COALESCE(CodArticulo, '') FROM MV_PartidasLin WHERE Id=" & id))
+                    Next
                     l.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
-            Assert.Equal({"91-J,92-F", "91-J,93-E", "Pais 36", "AV36|Vaca 36", ""}, vistos.ToArray)
+            Assert.Equal({"91-J,92-F", "91-J,93-E", "Pais 36", "AV36|Vaca 36", "", "FR|", "FR|", "Z6|AV3"}, vistos.ToArray)
         End Using
     End Sub
 
     ' Lots list: a saved listing of type MatV chosen in CoLista lists the lots in the filter through
     ' its own SQL (and the blank choice the lots again); Vista previa shows the lot in focus in the
-    ' lot's report format (MV_Partida_FmtImpr).
+    ' lot's report format (MV_Partida_FmtImpr): the pages' window, or the printer's preview when one is set up.
     <Fact>
     Public Sub Partidas_ListadoElegido_YVistaPreviaDeLaActual()
         Using b As New Base027
@@ -105,7 +112,7 @@ Public Class EnlacesMatanza2Tests
                     lista.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
-            Assert.True(vistos.Count = 3 AndAlso vistos(0) = "1|GUIA-36" AndAlso vistos(1) = "1|1" AndAlso vistos(2).Contains("revi"), String.Join(" / ", vistos))
+            Assert.True(vistos.Count = 3 AndAlso vistos(0) = "1|GUIA-36" AndAlso vistos(1) = "1|1" AndAlso (vistos(2).Contains("previa") OrElse vistos(2).Contains("Page 1")), String.Join(" / ", vistos))
         End Using
     End Sub
 
