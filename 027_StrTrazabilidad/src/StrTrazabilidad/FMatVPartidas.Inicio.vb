@@ -19,6 +19,7 @@ Namespace StrTrazabilidad
                 Dim q = _Sesion.Db.SQL
                 Dim Filtro As String = "C.FechaAnulacion IS NULL" & q.CondicionFechas("C.Fecha", TFechaDesde.Text, TFechaHasta.Text)
                 If TTercero.Text <> "" Then Filtro &= " AND C.CodTercero=" & q.PonComillas(TTercero.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "Comercial", TComercial.Text)
                 ' The listing chosen in CoLista, else the lots with their animals.
                 Dim Sql As String = SqlListado(Filtro)
                 If Sql = "" Then Sql = "SELECT C.Id,C.Serie,C.Numero,C.Fecha,C.CodTercero,C.Guia,C.Explotacion,C.Estado," &
