@@ -6215,26 +6215,3 @@ CREATE TABLE S_Perfiles (
     PRIMARY KEY (Perfil)
 );
 
-
--- The listings of the lists (the "Listado" combo and the Informes menu entries of a list, by
--- type: FraV, FraC, AlbC...; columns of its structure check).
-CREATE TABLE D_Listados (
-    Codigo varchar(10) NOT NULL,
-    Nombre varchar(50),
-    Tipo varchar(10),
-    Usuario varchar(20),
-    Perfil varchar(20),
-    NuevaPantalla bit,
-    TablaDinamica bit,
-    ISql text,
-    Formatos text,
-    Orden int,
-    UsuarioCrea varchar(20),
-    FechaCrea datetime,
-    UsuarioModifica varchar(20),
-    FechaModifica datetime,
-    UsuarioAnulacion varchar(20),
-    FechaAnulacion datetime,
-    Observaciones text,
-    PRIMARY KEY (Codigo)
-);
