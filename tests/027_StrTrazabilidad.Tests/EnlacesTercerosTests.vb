@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The third parties' list items joined by issue 32's third pass (TercerosMenusTests holds the
-''' first): Tipos básicos, Estadística, PVPs del cliente, the customer's units and the Tercero
-''' actual menu's block item, each clicked as a user does.
+''' first): Tipos básicos, Estadística, PVPs del cliente, the customer's units, the Tercero
+''' actual menu's block item and Exportar a otra empresa, each clicked as a user does.
 ''' </summary>
 Public Class EnlacesTercerosTests
 
@@ -114,6 +114,34 @@ Public Class EnlacesTercerosTests
             Base027.Clic(f.ActualBloquearMenu)
             Base027.Pausa()
             Assert.Equal("", b.Valor("SELECT FECHA_BLOQUEO FROM TB_TERCEROS WHERE COD_TERCERO='T945'"))
+        End Using
+    End Sub
+
+    ' Exportar a otra empresa: the selected third party and its centre are copied to the company
+    ' chosen (Empresa2, made from the shipped scripts).
+    <Fact>
+    Public Sub Lista_ExportarAOtraEmpresa_CopiaElTerceroYSusCentros()
+        Using b As New Base027
+            Dim sql = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "027_StrTrazabilidad", "src", "Sql"))
+            Base027.Crear(sql, "Empresa2", "Empresa.sql")
+            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM T_Empresas WHERE Empresa='EMP2'", False)
+            b.ST.Core.dbComunes.EjecutarSql("INSERT INTO T_Empresas (Empresa, Nombre, Orden, Conexion, DelegacionDefecto, MonedaDefecto) VALUES ('EMP2', 'Empresa 2', 2, 'server=(local);database=Empresa2', '01', 'EUR')", False)
+            Tercero(b, "T945")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='T945'")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO,COD_TIPO,COD_CENTRO,NOMBRE) VALUES ('T945','CLI','1','Centro T945')")
+            Dim f = Lista(b, "T945")
+            f.GridView2.SelectRow(0)
+            b.Dialogos.Acciones("FEmpresaSeleccionar") = Sub(d)
+                                                             CerradorDialogos.Todos(d).OfType(Of ListView).First.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "EMP2").Selected = True
+                                                             Base027.Clic(d.AcceptButton)
+                                                         End Sub
+            Base027.Clic(f.ExportarAOtraEmpresaMenuItem)
+            Base027.Pausa()
+            Dim destino As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            Assert.Equal("Tercero T945", SL.__DB.__A_Texto(destino.DimeValorCampo("SELECT NOMBRE FROM TB_TERCEROS WHERE COD_TERCERO='T945'")))
+            Assert.Equal("Centro T945", SL.__DB.__A_Texto(destino.DimeValorCampo("SELECT NOMBRE FROM TB_CENTROS WHERE COD_TERCERO='T945'")))
+            destino.Conexion.Close()
+            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM T_Empresas WHERE Empresa='EMP2'", False)
         End Using
     End Sub
 

@@ -198,6 +198,22 @@ Namespace StrTrazabilidad
             StrT.Doc.Fra.PantallaNueva(True, TerceroActual("", "", ""), "", MdiParent)
         End Sub
 
+        ' Exportar a otra empresa: the selected third parties with their centres copied to the
+        ' company chosen (Datos.Terceros.Exportar), a line each in the log.
+        Private Sub ExportarAOtraEmpresaMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarAOtraEmpresaMenuItem.Click
+            Dim Dt As DataTable = SeleccionTerceros()
+            If Dt Is Nothing OrElse Dt.Rows.Count = 0 Then Exit Sub
+            Dim Empresa As String = _ST.Empresa.DimeEmpresa(FEmpresaSeleccionar.AccionesSeleccionEmpresa.TraspasarDatos, "Empresa de destino")
+            If Empresa = "" Then Exit Sub
+            Dim Db As New SW.__DB(SL.__DB.TiposConexion.AccesoDirecto, _ST.Core.Sistema.Empresa.Conexion(Empresa), Empresa, Nothing, "", "", 45, Empresa)
+            If Not Db.Conectar Then MsgBox("Error conectando empresa:" & Empresa) : Exit Sub
+            Dim FLog As New SW.FListaMensajes
+            For Each Dr As DataRow In Dt.Rows
+                StrT.Datos.Terceros.Exportar(Db, Dr("Cod_Tercero").ToString, 0, FLog)
+            Next
+            FLog.Show()
+        End Sub
+
     End Class
 
 End Namespace
