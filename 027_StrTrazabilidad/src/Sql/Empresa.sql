@@ -5614,6 +5614,37 @@ CREATE TABLE UBICACION (
     PRIMARY KEY (Cod_Ubicacion)
 );
 
+CREATE TABLE UT_Fichas (
+    Ficha varchar(20) NOT NULL,
+    Nombre varchar(100),
+    Tipo varchar(20),
+    Tama_Ancho varchar(20),
+    Tama_Alto varchar(20),
+    Posicion_X varchar(20),
+    Posicion_Y varchar(20),
+    Anchor int,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (Ficha)
+);
+
+CREATE TABLE UT_FichasLin (
+    Linea int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Ficha varchar(20),
+    Grupo varchar(50),
+    Orden int,
+    Nombre varchar(50),
+    Titulo varchar(100),
+    Control varchar(20),
+    Valor text,
+    Enabled bit
+);
+
 CREATE TABLE UT_Grupos (
     Grupo varchar(50),
     Nombre varchar(100),

@@ -18,10 +18,10 @@ Public Class ClFicha
     Public Property Ficha As String
     Public Property Nombre As String
     Public Property Tipo As String
-    Public Property sWidth As String
-    Public Property sHeight As String
-    Public Property sPosicion_X As String
-    Public Property sPosicion_Y As String
+    Public Property sWidth As String = ""
+    Public Property sHeight As String = ""
+    Public Property sPosicion_X As String = ""
+    Public Property sPosicion_Y As String = ""
 
     Public Property DatosCargados As Boolean
     Public Property Anchor As AnchorStyles
@@ -122,7 +122,7 @@ Public Class ClFicha
 
     Private ReadOnly Property Db As SW.__DB
         Get
-            Return Conexion.Db(NorsaNia.__Conexion.BasesDeDatos.Trazabilidad)
+            Return Conexion.Db(NorsaNia.__Conexion.BasesDeDatos.Empresa)
         End Get
     End Property
     Friend Function SqlLineas() As String

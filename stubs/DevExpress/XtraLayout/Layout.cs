@@ -287,7 +287,7 @@ namespace DevExpress.XtraLayout
         /// <summary>Places every visible item; hides the controls of items not shown.</summary>
         internal void Arrange()
         {
-            if (init > 0 || root == null) return;
+            if (init > 0 || root == null || surface.ClientSize.Width <= SystemInformation.VerticalScrollBarWidth) return; // no room yet (Mono breaks the scroll bars of a 1x1 surface)
             surface.SuspendLayout();
             try
             {
