@@ -18,6 +18,12 @@ Public Class FichasTests
             b.Sql("INSERT INTO TB_CONFIG (Parametro,Valor,Perfil,Usuario,Puesto) VALUES ('FichaUsuario','FT1','*','*','*')")
             Dim sesion = StrTrazabilidad.ModGlobal._Sesion
             Try
+                ' No parameter: the first activation shows nothing.
+                sesion.FichaUsuario = Nothing
+                Dim sin = b.Mostrar(New LorvaRa.FMain)
+                Base027.Llamar(sin, "FMain_Activated", sin, EventArgs.Empty)
+                Assert.Null(Base027.Ctl(sin, "_FichaUsuarioContenedor"))
+                sin.Close()
                 b.ST.Core.IniciarParametros = True
                 Assert.True(sesion.GeneraMaestrosEmpresa())
                 Dim m = b.Mostrar(New LorvaRa.FMain)
@@ -33,6 +39,9 @@ Public Class FichasTests
                 Assert.True(lay.Visible)
                 Base027.Clic(Base027.Ctl(m, "FormasPagoMenuItem"))
                 Assert.False(lay.Visible)
+                ' Later activations leave the same panel.
+                Base027.Llamar(m, "FMain_Activated", m, EventArgs.Empty)
+                Assert.Same(cont, Base027.Ctl(m, "_FichaUsuarioContenedor"))
             Finally
                 b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='FichaUsuario'")
                 sesion.FichaUsuario = Nothing
