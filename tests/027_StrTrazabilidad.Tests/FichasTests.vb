@@ -12,7 +12,7 @@ Public Class FichasTests
             b.Sql("DELETE FROM UT_Fichas WHERE Ficha='FT1'")
             b.Sql("DELETE FROM UT_FichasLin WHERE Ficha='FT1'")
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='FichaUsuario'")
-            b.Sql("INSERT INTO UT_Fichas (Ficha,Nombre,Tipo,Tama_Ancho,Tama_Alto,Posicion_X,Posicion_Y,Anchor) VALUES ('FT1','Turno','Usuario','300','120','20','30',5)")
+            b.Sql("INSERT INTO UT_Fichas (Ficha,Nombre,Tipo,Tama_Ancho,Tama_Alto,Posicion_X,Posicion_Y,Anchor) VALUES ('FT1','Turno','Usuario','300','120','W-w-20','30',9)")
             b.Sql("INSERT INTO UT_FichasLin (Ficha,Grupo,Orden,Nombre,Titulo,Control,Valor,Enabled) VALUES ('FT1','Turno',1,'USUARIO','Usuario','LABEL','{Usuario}',1)")
             b.Sql("INSERT INTO UT_FichasLin (Ficha,Grupo,Orden,Nombre,Titulo,Control,Valor,Enabled) VALUES ('FT1','Turno',2,'PUESTO','Puesto','TEXT','{Puesto}',0)")
             b.Sql("INSERT INTO TB_CONFIG (Parametro,Valor,Perfil,Usuario,Puesto) VALUES ('FichaUsuario','FT1','*','*','*')")
@@ -31,7 +31,7 @@ Public Class FichasTests
                 Dim cont = DirectCast(Base027.Ctl(m, "_FichaUsuarioContenedor"), LorvaRa.ClFichaContenedor)
                 Dim lay = cont.LayoutControl
                 Assert.Same(m, lay.Parent)
-                Assert.Equal(New Drawing.Rectangle(20, 30, 300, 120), lay.Bounds)
+                Assert.Equal(New Drawing.Rectangle(m.Width - 320, 30, 300, 120), lay.Bounds)
                 Assert.Equal("ADMIN", CerradorDialogos.Todos(lay).Single(Function(c) TypeOf c Is DevExpress.XtraEditors.LabelControl).Text)
                 Dim puesto = CerradorDialogos.Todos(lay).Single(Function(c) TypeOf c Is DevExpress.XtraEditors.TextEdit)
                 Assert.Equal("001", puesto.Text)

@@ -162,6 +162,18 @@ Public Class ClFicha
         End Get
     End Property
 
+    ''' <summary>
+    ''' Sizes and positions are expressions once W, H, w and h are replaced ("800-20" gives 780);
+    ''' text that is no expression, such as a half-typed one, gives 0.
+    ''' </summary>
+    Private Shared Function A_Integer(s As String) As Integer
+        Try
+            Return CInt(New DataTable().Compute(s, ""))
+        Catch ex As Exception
+            Return 0
+        End Try
+    End Function
+
     Function Location(Padre As Control) As Point
         Return sh_Location(Padre, Width(Padre), Height(Padre), sPosicion_X, sPosicion_Y)
     End Function
