@@ -1501,6 +1501,7 @@ CREATE TABLE PERSONAL (
     CH_REPARTIDOR bit,
     VEHICULO varchar(50),
     TIPO_ARTICULO varchar(20),
+    TELEFONO1 varchar(20),
     PRIMARY KEY (COD_PERSONAL)
 );
 
@@ -2932,7 +2933,14 @@ CREATE TABLE TB_CABFACT (
     REF_FACTURA varchar(50),
     OBS_CAB text,
     OBS_PIE text,
-    OBS_CONSIGNATARIO text
+    OBS_CONSIGNATARIO text,
+    -- The accounts Doc.Fra.ColocarCuentas puts on the invoice and the posted mark that
+    -- Doc.Fra.Contabilidad.Exportar writes (FFrasLista's Contabilizar/Descontabilizar).
+    CUENTA_CONT varchar(20),
+    CUENTA_ART varchar(20),
+    CH_CONTA bit,
+    FECHA_CONTA datetime,
+    USUARIO_CONTA varchar(20)
 );
 
 CREATE TABLE TB_CABFACTC (
@@ -3035,7 +3043,14 @@ CREATE TABLE TB_CABFACTC (
     REF_FACTURA varchar(50),
     OBS_CAB text,
     OBS_PIE text,
-    OBS_CONSIGNATARIO text
+    OBS_CONSIGNATARIO text,
+    -- The accounts Doc.Fra.ColocarCuentas puts on the invoice and the posted mark that
+    -- Doc.Fra.Contabilidad.Exportar writes (FFrasLista's Contabilizar/Descontabilizar).
+    CUENTA_CONT varchar(20),
+    CUENTA_ART varchar(20),
+    CH_CONTA bit,
+    FECHA_CONTA datetime,
+    USUARIO_CONTA varchar(20)
 );
 
 CREATE TABLE TB_CABLIQ (
@@ -6068,6 +6083,10 @@ CREATE TABLE D_Tipos_Operacion (
     R_S varchar(1),
     LLEVA_IVA bit,
     LLEVA_RE bit,
+    -- The tax-return keys of the regime that the accounting file carries (Doc.Fra.Contabilidad.Exportar).
+    CLAVE_347 varchar(10),
+    CLAVE_349 varchar(10),
+    CLAVE_340 varchar(10),
     PRIMARY KEY (TipOp)
 );
 
@@ -6082,6 +6101,11 @@ CREATE TABLE D_Tipos_Iva (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
+    -- The VAT and surcharge accounts of each shipped regime ("CTA_IVA_"/"CTA_RE_" & regime, Doc.Fra.Contabilidad.Exportar).
+    CTA_IVA_VNAC varchar(20),
+    CTA_IVA_CNAC varchar(20),
+    CTA_RE_VNAC varchar(20),
+    CTA_RE_CNAC varchar(20),
     PRIMARY KEY (TipIva)
 );
 
@@ -6090,6 +6114,29 @@ CREATE TABLE D_Corresp_Iva (
     TIPIVA_VIEJO varchar(10),
     TIPIVA_NUEVO varchar(10),
     FECHA_CAMBIO datetime
+);
+
+-- The listings of the lists' CoLista and Informes menus (NorsaNia.__Listados on the company
+-- database; fields as LorvaRaConfiguracion creates D_Listados).
+CREATE TABLE D_Listados (
+    Codigo varchar(10) NOT NULL,
+    Nombre varchar(50),
+    Tipo varchar(10),
+    Usuario varchar(20),
+    Perfil varchar(20),
+    NuevaPantalla bit,
+    TablaDinamica bit,
+    ISql text,
+    Formatos text,
+    Orden int,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (Codigo)
 );
 
 -- The user profiles as FrmOperaciones reads them (028: __Sistema.__Perfiles on the company database).
