@@ -18,10 +18,10 @@ Public Class ClFicha
     Public Property Ficha As String
     Public Property Nombre As String
     Public Property Tipo As String
-    Public Property sWidth As String
-    Public Property sHeight As String
-    Public Property sPosicion_X As String
-    Public Property sPosicion_Y As String
+    Public Property sWidth As String = ""
+    Public Property sHeight As String = ""
+    Public Property sPosicion_X As String = ""
+    Public Property sPosicion_Y As String = ""
 
     Public Property DatosCargados As Boolean
     Public Property Anchor As AnchorStyles
@@ -122,7 +122,7 @@ Public Class ClFicha
 
     Private ReadOnly Property Db As SW.__DB
         Get
-            Return Conexion.Db(NorsaNia.__Conexion.BasesDeDatos.Trazabilidad)
+            Return Conexion.Db(NorsaNia.__Conexion.BasesDeDatos.Empresa)
         End Get
     End Property
     Friend Function SqlLineas() As String
@@ -161,6 +161,18 @@ Public Class ClFicha
             Return A_Integer(s)
         End Get
     End Property
+
+    ''' <summary>
+    ''' Sizes and positions are expressions once W, H, w and h are replaced ("800-20" gives 780);
+    ''' text that is no expression, such as a half-typed one, gives 0.
+    ''' </summary>
+    Private Shared Function A_Integer(s As String) As Integer
+        Try
+            Return CInt(New DataTable().Compute(s, ""))
+        Catch ex As Exception
+            Return 0
+        End Try
+    End Function
 
     Function Location(Padre As Control) As Point
         Return sh_Location(Padre, Width(Padre), Height(Padre), sPosicion_X, sPosicion_Y)
