@@ -74,6 +74,14 @@ Public Class Base027
         db.Conexion.Close()
     End Sub
 
+    ' A second company EMP2 (database Empresa2 from the shipped schema) that the company choosers
+    ' offer; Empresa2(False) takes it out of T_Empresas again.
+    Public Sub Empresa2(Optional registrar As Boolean = True)
+        If registrar Then Crear(Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "027_StrTrazabilidad", "src", "Sql")), "Empresa2", "Empresa.sql")
+        ST.Core.dbComunes.EjecutarSql("DELETE FROM T_Empresas WHERE Empresa='EMP2'", False)
+        If registrar Then ST.Core.dbComunes.EjecutarSql("INSERT INTO T_Empresas (Empresa, Nombre, Orden, Conexion, DelegacionDefecto, MonedaDefecto) VALUES ('EMP2', 'Empresa 2', 2, 'server=(local);database=Empresa2', '01', 'EUR')", False)
+    End Sub
+
     Public Function Valor(s As String) As String
         Return SL.__DB.__A_Texto(ST.Core.dbE.DimeValorCampo(s))
     End Function

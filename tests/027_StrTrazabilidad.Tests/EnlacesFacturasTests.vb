@@ -86,10 +86,7 @@ Public Class EnlacesFacturasTests
     <Fact>
     Public Sub MoverAOtraEmpresa_LaFacturaPasaConSusLineas()
         Using b As New Base027
-            Dim sql = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "027_StrTrazabilidad", "src", "Sql"))
-            Base027.Crear(sql, "Empresa2", "Empresa.sql")
-            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM T_Empresas WHERE Empresa='EMP2'", False)
-            b.ST.Core.dbComunes.EjecutarSql("INSERT INTO T_Empresas (Empresa, Nombre, Orden, Conexion, DelegacionDefecto, MonedaDefecto) VALUES ('EMP2', 'Empresa 2', 2, 'server=(local);database=Empresa2', '01', 'EUR')", False)
+            b.Empresa2()
             Dim fra = ""
             Dim l = Lista(b, "CMOV", fra)
             Dim elegir = Function(empresa As String) New Action(Of Form)(Sub(f)
@@ -108,7 +105,7 @@ Public Class EnlacesFacturasTests
             destino.Conexion.Close()
             Assert.Equal("0|0", b.Valor("SELECT CAST((SELECT COUNT(*) FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "') AS VARCHAR)+'|'+CAST((SELECT COUNT(*) FROM TB_LINFACT WHERE COD_FACTURA='" & fra & "') AS VARCHAR)"))
             Assert.Equal(0, DirectCast(Base027.Ctl(l, "GridView1"), GridView).RowCount)
-            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM T_Empresas WHERE Empresa='EMP2'", False)
+            b.Empresa2(False)
         End Using
     End Sub
 

@@ -122,10 +122,7 @@ Public Class EnlacesTercerosTests
     <Fact>
     Public Sub Lista_ExportarAOtraEmpresa_CopiaElTerceroYSusCentros()
         Using b As New Base027
-            Dim sql = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "027_StrTrazabilidad", "src", "Sql"))
-            Base027.Crear(sql, "Empresa2", "Empresa.sql")
-            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM T_Empresas WHERE Empresa='EMP2'", False)
-            b.ST.Core.dbComunes.EjecutarSql("INSERT INTO T_Empresas (Empresa, Nombre, Orden, Conexion, DelegacionDefecto, MonedaDefecto) VALUES ('EMP2', 'Empresa 2', 2, 'server=(local);database=Empresa2', '01', 'EUR')", False)
+            b.Empresa2()
             Tercero(b, "T945")
             b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='T945'")
             b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO,COD_TIPO,COD_CENTRO,NOMBRE) VALUES ('T945','CLI','1','Centro T945')")
@@ -141,7 +138,7 @@ Public Class EnlacesTercerosTests
             Assert.Equal("Tercero T945", SL.__DB.__A_Texto(destino.DimeValorCampo("SELECT NOMBRE FROM TB_TERCEROS WHERE COD_TERCERO='T945'")))
             Assert.Equal("Centro T945", SL.__DB.__A_Texto(destino.DimeValorCampo("SELECT NOMBRE FROM TB_CENTROS WHERE COD_TERCERO='T945'")))
             destino.Conexion.Close()
-            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM T_Empresas WHERE Empresa='EMP2'", False)
+            b.Empresa2(False)
         End Using
     End Sub
 
