@@ -66,9 +66,11 @@ Public Class EnlacesFacturasTests
             Responder(b, "1", "7")
             Guardar(b, archivo)
             Todas(l)
+            ' Only a log this click opens counts (other tests may leave theirs open).
+            Dim antes = Application.OpenForms.OfType(Of SW.FListaMensajes).ToList
             Base027.Clic(Base027.Ctl(l, "ContabilizarMenuItem"))
             Base027.Pausa()
-            Dim avisos = Application.OpenForms.OfType(Of SW.FListaMensajes).LastOrDefault
+            Dim avisos = Application.OpenForms.OfType(Of SW.FListaMensajes).Except(antes).LastOrDefault
             Assert.True(avisos Is Nothing, If(avisos Is Nothing, "", avisos.TextoLineas()) & String.Join("|", b.Dialogos.Vistos))
             Assert.Equal("True", b.Valor("SELECT CH_CONTA FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             Dim lineas = IO.File.ReadAllLines(archivo)

@@ -139,6 +139,7 @@ Public Class EnlacesTercerosTests
             Assert.Equal("Centro T945", SL.__DB.__A_Texto(destino.DimeValorCampo("SELECT NOMBRE FROM TB_CENTROS WHERE COD_TERCERO='T945'")))
             destino.Conexion.Close()
             b.Empresa2(False)
+            Application.OpenForms.OfType(Of SW.FListaMensajes).ToList.ForEach(Sub(w) w.Close())
         End Using
     End Sub
 
