@@ -5138,6 +5138,7 @@ CREATE TABLE TB_TARIFA_LIN (
 
 CREATE TABLE TB_TERCEROS (
     COD_TERCERO varchar(12) NOT NULL,
+    EMPRESA varchar(20),
     NOMBRE varchar(100),
     Usuario_Alta varchar(20),
     Fecha_Alta datetime,
@@ -5977,11 +5978,11 @@ SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_CENTROS_TIPO;
 -- The suppliers and the customers as 028's third-party lookups read them (Terceros.DimeTercero):
 -- a party with a type of that kind (its own or a centre's); EMPRESA NULL = shared by every company.
 CREATE VIEW V_Proveedores AS
-SELECT T.*, NULL AS EMPRESA FROM TB_TERCEROS T
+SELECT T.* FROM TB_TERCEROS T
 WHERE T.COD_TIPO_P IS NOT NULL OR T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'P');
 
 CREATE VIEW V_Clientes AS
-SELECT T.*, NULL AS EMPRESA FROM TB_TERCEROS T
+SELECT T.* FROM TB_TERCEROS T
 WHERE T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'C');
 
 -- The owner of each deposit document (the deposit's exit lists its elements by owner): the
