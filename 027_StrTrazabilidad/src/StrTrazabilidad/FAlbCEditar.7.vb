@@ -496,5 +496,41 @@ Partial Class FAlbCEditar
         End Try
     End Sub
 
+    Private Sub BFechaPedido_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BFechaPedido.Click
+        SW.Util.MostrarCalendario(TFechaPedido, "")
+    End Sub
+
+    Private Sub BFechaEntrega_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BFechaEntrega.Click
+        SW.Util.MostrarCalendario(TFechaEntrega, "")
+    End Sub
+
+    Private Sub BDelEntrega_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BDelEntrega.Click
+        Dim Delegacion As String = _ST.Core.Empresa.Delegaciones.Seleccionar(False)
+        If Delegacion <> "" Then TDelEntrega.Text = Delegacion
+    End Sub
+
+    Private Sub BTerceroInterno_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BTerceroInterno.Click
+        _ST.Core.Empresa.Terceros.SeleccionarTercerosInternos(TTerceroInterno, False)
+    End Sub
+
+    ' One of the predefined purchase and sale conditions (FMain's Condiciones de compra/venta), by its text.
+    Private Sub BCondiciones_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BCondiciones.Click
+        _ST.Core.Utilidades.Seleccionar(TCondiciones, "SELECT DESCRIPCION,CODIGO FROM TB_CONDICIONES ORDER BY CODIGO", "Condiciones", False)
+    End Sub
+
+    ' Registers an incidence of the reception delivery notes (type S) on this document.
+    Private Sub TSB_Incidencias_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Incidencias.Click
+        If _CodigoPedido <> "" Then _ST.Core.Empresa.Produccion.Incidencias.WinPantallaRegistrarIncidencia(_CodigoPedido, "S")
+    End Sub
+
+    Private Sub TSB_Rellenar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Rellenar.Click
+        RellenaPedido()
+    End Sub
+
+    ' As the sales editor's: an order left without lines is offered for deletion, then the form closes.
+    Private Sub TSB_Cancelar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Cancelar.Click
+        If ComprobarHayLineas(True) Then Me.DialogResult = Windows.Forms.DialogResult.Cancel : Me.Close()
+    End Sub
+
 End Class
 End Namespace

@@ -48,6 +48,13 @@ Partial Friend Class FAlbCLista
         If cod <> "" Then Doc.AlbC.ImprimeListaPesadas(cod)
     End Sub
 
+    ' The elements received with the current document, on the elements list (as the traceability
+    ' graph shows a purchase delivery note's).
+    Private Sub ListaDeElementosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListaDeElementosToolStripMenuItem.Click
+        Dim cod As String = CodPedidoActual()
+        If cod <> "" Then Doc.Elementos.PantallaLista(Me.MdiParent, FElementosLista.tiposRegistros.Recepcion, "PEDIDOCOMPRA=" & cod)
+    End Sub
+
     Private Sub AnularToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnularToolStripMenuItem.Click
         Dim cod As String = CodPedidoActual()
         If cod = "" Then Exit Sub
