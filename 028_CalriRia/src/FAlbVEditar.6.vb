@@ -309,6 +309,10 @@ Partial Public Class FAlbVEditar
         _core.Empresa.Personal.WinPantallaSeleccionarRepartidor(TRepartidor, False)
     End Sub
 
+    Private Sub BVehiculo_Click(sender As System.Object, e As System.EventArgs) Handles BVehiculo.Click
+        _core.Empresa.Vehiculos.WinPantallaSeleccionar(TVehiculo, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+    End Sub
+
 
     ''' <summary>
     ''' Every agent button uses the same selector. Each writes into its own text box.

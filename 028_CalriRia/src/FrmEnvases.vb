@@ -147,6 +147,10 @@ Public Class FrmEnvases
         LV.Imprimir(LVTipos, "Punto verde", "", "", Nothing)
     End Sub
 
+    Private Sub TSB_TiposCerrar_Click(sender As Object, e As EventArgs) Handles TSB_TiposCerrar.Click
+        Me.Close()
+    End Sub
+
     Private Sub TSB_TiposNuevo_Click(sender As Object, e As EventArgs) Handles TSB_TiposNuevo.Click
 
         Try

@@ -5395,6 +5395,8 @@ CREATE TABLE TB_TERCEROS (
     SERIE_IVA varchar(50),
     SERIE_IVA_P varchar(50),
     ESTADO_PREDET varchar(50),
+    -- The company a third party belongs to (empty: every company), filtered by the third-party picker (028 Terceros.WinPantallaSeleccionarTercero).
+    EMPRESA varchar(50),
     PRIMARY KEY (COD_TERCERO)
 );
 

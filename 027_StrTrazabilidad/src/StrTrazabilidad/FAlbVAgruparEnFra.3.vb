@@ -141,6 +141,12 @@ Partial Friend Class FAlbVAgruparEnFra
     Private Sub BTercero_Click(sender As Object, e As EventArgs) Handles BCliente.Click
         _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TCliente, True, True, "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "", "A", Nothing)
     End Sub
+    Private Sub BDivisa_Click(sender As Object, e As EventArgs) Handles BDivisa.Click
+        _ST.Core.Sistema.Monedas.WinPantallaSeleccionar(TDivisa, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+    End Sub
+    Private Sub BAgente_Click(sender As Object, e As EventArgs) Handles BAgente.Click
+        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente, True)
+    End Sub
 
     Private Sub BFlecha_0_Click(sender As Object, e As EventArgs) Handles BFlecha_0.Click
         PulsarFlecha(0)

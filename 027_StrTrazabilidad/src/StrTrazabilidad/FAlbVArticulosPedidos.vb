@@ -92,6 +92,18 @@ Public Class FAlbVArticulosPedidos
     Private Sub BFechaEntregaHasta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BFechaEntregaHasta.Click
         SW.Util.MostrarCalendario(TFechaEntregaHasta, "")
     End Sub
+    Private Sub BCierrePrevIni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCierrePrevIni.Click
+        SW.Util.MostrarCalendario(TCierrePrevIni, "")
+    End Sub
+    Private Sub BCierrePrevFin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCierrePrevFin.Click
+        SW.Util.MostrarCalendario(TCierrePrevFin, "")
+    End Sub
+    Private Sub BPreparacionPrevIni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BPreparacionPrevIni.Click
+        SW.Util.MostrarCalendario(TPreparacionPrevIni, "")
+    End Sub
+    Private Sub BPreparacionPrevFin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BPreparacionPrevFin.Click
+        SW.Util.MostrarCalendario(TPreparacionPrevFin, "")
+    End Sub
     Private Sub BAgente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAgente.Click
         _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente, True)
     End Sub

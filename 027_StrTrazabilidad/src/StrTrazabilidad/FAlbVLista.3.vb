@@ -529,7 +529,7 @@ Partial Public Class FAlbVLista
 
 #Region " EDITAR DOCUMENTO ACTUAL "
 
-    Private Sub EditarMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditarMenuItem.Click
+    Private Sub EditarMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditarMenuItem.Click, TS_Editar.Click
         EditarActual()
     End Sub
 
@@ -833,11 +833,11 @@ Partial Public Class FAlbVLista
 
     End Sub
 
-    Private Sub NuevoPedidoMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoPedidoMenuItem1.Click
+    Private Sub NuevoPedidoMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoPedidoMenuItem1.Click, NuevoPedidoMenuItem.Click
         StrT.Doc.Pedidos.PantallaNuevo(False, MdiParent, "", "")
     End Sub
 
-    Private Sub NuevoAlbaranMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoAlbaranMenuItem1.Click
+    Private Sub NuevoAlbaranMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoAlbaranMenuItem1.Click, NuevoAlbaranMenuItem.Click
         StrT.Doc.AlbV.PantallaNuevo(MdiParent, "", "", "")
     End Sub
     ''' <summary>

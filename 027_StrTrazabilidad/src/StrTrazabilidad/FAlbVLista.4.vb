@@ -120,7 +120,7 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
-    Private Sub TSB_Cerrar_Click(sender As Object, e As EventArgs) Handles TSB_Cerrar.Click
+    Private Sub TSB_Cerrar_Click(sender As Object, e As EventArgs) Handles TSB_Cerrar.Click, CerrarPantallaToolStripMenuItem.Click
         Try
             ' Any exception while closing is discarded without a message.
             Me.Close()
@@ -387,7 +387,7 @@ Partial Public Class FAlbVLista
 #End Region
 
 #Region "Preparar --> Conformar"
-    Private Sub TS_Preparar_Click(sender As Object, e As EventArgs) Handles TS_Preparar.Click
+    Private Sub TS_Preparar_Click(sender As Object, e As EventArgs) Handles TS_Preparar.Click, ActualPrepararMenuItem.Click
         Try
             Dim Pedido As String = DimeCodPedidoActual(True)
             If Pedido <> "" Then

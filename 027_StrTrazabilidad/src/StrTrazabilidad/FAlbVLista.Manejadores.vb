@@ -28,5 +28,104 @@ Partial Public Class FAlbVLista
         _ST.Core.Empresa.Familias.WinPantallaSeleccionar(TCodFamilia, "{Codigo},{Nombre}", "", True, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
     End Sub
 
+    Private Sub TS_RehacerLista_Click(sender As Object, e As EventArgs) Handles TS_RehacerLista.Click, RehacerListaMenuItem.Click
+        RellenaLV()
+    End Sub
+
+    ' The list the form fills is the headers' one.
+    Private Sub TS_CopiarLista_Click(sender As Object, e As EventArgs) Handles TS_CopiarLista.Click, CopiarListaMenuItem.Click
+        If _StrGrid IsNot Nothing Then _StrGrid.Copiar(False, False)
+    End Sub
+
+    ' The print button prints the current document as the note's own screen does: a closed one as
+    ' a delivery note, an open one as an order.
+    Private Sub TSB_Imprimir_ButtonClick(sender As Object, e As EventArgs) Handles TSB_Imprimir.ButtonClick
+        Try
+            Dim cod As String = DimeCodPedidoActual(True)
+            If cod = "" Then Exit Sub
+            If Empresa.Docs.AlbV.EstaCerrado(cod) Then Empresa.Docs.AlbV.ImprimirAlbaran(cod, False, "") Else Empresa.Docs.AlbV.ImprimirPedido(cod, "", False, False, Nothing)
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    ' The customer filter's pickers, as the items-to-prepare and comparison screens pick the same values.
+    Private Sub BTipo_Click(sender As Object, e As EventArgs) Handles BTipo.Click
+        _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(TTipo, True, "C", LTipo)
+    End Sub
+
+    Private Sub BCliente_Click(sender As Object, e As EventArgs) Handles BCliente.Click
+        _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TCliente, True, True, "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "", "A", Nothing)
+    End Sub
+
+    Private Sub BCentro_Click(sender As Object, e As EventArgs) Handles BCentro.Click
+        _ST.Core.Empresa.Centros.WinPantallaSeleccionarCentro(TCentro, TCliente.Text, TTipo.Text, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Cliente, True, True, "C.COD_CENTRO,C.COD_TIPO,C.NOMBRE,C.DIRECCION,C.POBLACION")
+    End Sub
+
+    Private Sub BAgente_Click(sender As Object, e As EventArgs) Handles BAgente.Click
+        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente, True)
+    End Sub
+
+    Private Sub BAgente2_Click(sender As Object, e As EventArgs) Handles BAgente2.Click
+        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente2, True)
+    End Sub
+
+    Private Sub BAgente3_Click(sender As Object, e As EventArgs) Handles BAgente3.Click
+        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente3, True)
+    End Sub
+
+    Private Sub BComercialInt_Click(sender As Object, e As EventArgs) Handles BComercialInt.Click
+        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TComercialInt, True)
+    End Sub
+
+    Private Sub BRepart_Click(sender As Object, e As EventArgs) Handles BRepart.Click
+        _ST.Core.Empresa.Personal.WinPantallaSeleccionarRepartidor(TRepart, True)
+    End Sub
+
+    Private Sub BRutas_Click(sender As Object, e As EventArgs) Handles BRutas.Click
+        _ST.Core.Empresa.Rutas.WinPantallaSeleccionar(TRutas, "{Codigo},{Nombre}", "", True, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+    End Sub
+
+    ' The date filters' calendars.
+    Private Sub BFEntregaIni_Click(sender As Object, e As EventArgs) Handles BFEntregaIni.Click
+        Util.MostrarCalendario(TFEntregaIni, "")
+    End Sub
+
+    Private Sub BFEntregaFin_Click(sender As Object, e As EventArgs) Handles BFEntregaFin.Click
+        Util.MostrarCalendario(TFEntregaFin, "")
+    End Sub
+
+    Private Sub BFPedidoIni_Click(sender As Object, e As EventArgs) Handles BFPedidoIni.Click
+        Util.MostrarCalendario(TFPedidoIni, "")
+    End Sub
+
+    Private Sub BFPedidoFin_Click(sender As Object, e As EventArgs) Handles BFPedidoFin.Click
+        Util.MostrarCalendario(TFPedidoFin, "")
+    End Sub
+
+    Private Sub BFCierreIni_Click(sender As Object, e As EventArgs) Handles BFCierreIni.Click
+        Util.MostrarCalendario(TFCierreIni, "")
+    End Sub
+
+    Private Sub BFCierreFin_Click(sender As Object, e As EventArgs) Handles BFCierreFin.Click
+        Util.MostrarCalendario(TFCierreFin, "")
+    End Sub
+
+    Private Sub BFConformacionIni_Click(sender As Object, e As EventArgs) Handles BFConformacionIni.Click
+        Util.MostrarCalendario(TFConformacionIni, "")
+    End Sub
+
+    Private Sub BFConformacionFin_Click(sender As Object, e As EventArgs) Handles BFConformacionFin.Click
+        Util.MostrarCalendario(TFConformacionFin, "")
+    End Sub
+
+    Private Sub BFExportacionIni_Click(sender As Object, e As EventArgs) Handles BFExportacionIni.Click
+        Util.MostrarCalendario(TFExportacionIni, "")
+    End Sub
+
+    Private Sub BFExportacionFin_Click(sender As Object, e As EventArgs) Handles BFExportacionFin.Click
+        Util.MostrarCalendario(TFExportacionFin, "")
+    End Sub
+
 End Class
 End Namespace

@@ -64,6 +64,10 @@ Public Class FPedidoBarquetas
         TFechaEntrega.SelectAll()
     End Sub
 
+    Private Sub BFechaPedido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BFechaPedido.Click
+        SW.Util.MostrarCalendario(TFechaPedido)
+    End Sub
+
     Private Sub TNumeroPedido_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TNumeroPedido.Enter
         TNumeroPedido.SelectAll()
     End Sub

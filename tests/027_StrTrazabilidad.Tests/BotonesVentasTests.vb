@@ -1,0 +1,245 @@
+Imports System.IO
+
+''' <summary>
+''' The buttons and menu items of the sales screens that nothing joined before: the sales list's
+''' filter pickers and calendars (FAlbVLista, from FMain's Ventas menu), its Rehacer/Copiar lista,
+''' Editar, Preparar, print button and Cerrar pantalla; the pickers and calendars of the grouping
+''' into invoices, the items to prepare and the tray order; the vehicle of 028's note editor and
+''' the containers screen's Cerrar.
+''' </summary>
+Public Class BotonesVentasTests
+
+    Private Shared Function Texto(f As Form, nombre As String) As String
+        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
+    End Function
+
+    ' A selection grid (FGridLista: third-party, type and master pickers) answered with one code.
+    Private Shared Sub ElegirEnLista(b As Base027, codigo As String)
+        b.Dialogos.Acciones("FGridLista") = Sub(f)
+                                                Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                Dim fila = Enumerable.Range(0, v.RowCount).FirstOrDefault(Function(i) v.GetDataRow(i)(0).ToString = codigo)
+                                                v.ClearSelection()
+                                                v.FocusedRowHandle = fila
+                                                v.SelectRow(fila)
+                                                Base027.Llamar(f, "PulsarAceptar")
+                                            End Sub
+    End Sub
+
+    ' The staff pickers (SW's FSeleccion) answered with the code typed in their search box.
+    Private Shared Sub ElegirPersonal(b As Base027, codigo As String)
+        b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = codigo
+                                                Base027.Llamar(s, "Aceptar")
+                                                s.DialogResult = DialogResult.OK
+                                            End Sub
+    End Sub
+
+    ' The calendar (FrmPreguntarFecha) answered with a date.
+    Private Shared Sub Fecha(b As Base027, d As Date)
+        b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(f)
+                                                       DirectCast(Base027.Ctl(f, "TFecha"), Control).Text = Format(d, "d")
+                                                       f.DialogResult = DialogResult.OK
+                                                   End Sub
+    End Sub
+
+    ' Customer type H3C, customers H3A (centres 0, 1) and H3B, agent H3G, delivery man H3R, route
+    ' H3T, vehicle H3V; three orders: H3A centre 1 and centre 0 on the 3rd, H3B on the 4th, all of
+    ' agent H3G. Then FMain's Ventas › Albaranes › Lista.
+    Private Shared Function Lista(b As Base027, ByRef pedidos() As String) As Form
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3C'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3C', 'Clientes H3', 'C')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'H3%'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H3A', 'Carnes H3A', 'H3C', 'A'), ('H3B', 'Carnes H3B', 'H3C', 'A')")
+        b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'H3%'")
+        b.Sql("INSERT INTO TB_CENTROS (COD_TIPO, COD_TERCERO, COD_CENTRO, NOMBRE) VALUES ('H3C', 'H3A', '0', 'Central'), ('H3C', 'H3A', '1', 'Tienda'), ('H3C', 'H3B', '0', 'Central')")
+        b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL LIKE 'H3%'")
+        b.Sql("INSERT INTO PERSONAL (Cod_Pesonal, COD_PERSONAL, Nombre, CH_AGENTE, CH_REPARTIDOR) VALUES ('H3G', 'H3G', 'Agente H3', 1, 0), ('H3R', 'H3R', 'Repartidor H3', 0, 1)")
+        b.Sql("DELETE FROM TB_RUTAS WHERE Cod_Ruta='H3T'")
+        b.Sql("INSERT INTO TB_RUTAS (Cod_Ruta, Descripcion) VALUES ('H3T', 'Ruta H3')")
+        b.Sql("DELETE FROM TB_VEHICULOS WHERE Matricula='H3V'")
+        b.Sql("INSERT INTO TB_VEHICULOS (Matricula, Descripcion) VALUES ('H3V', 'Camion H3')")
+        If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE TIPO='AV' AND SERIE='AA'") = "0" Then
+            b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('AV', 'EMP1', '01', '9999', 'AA', 0)")
+        End If
+        Dim docs = b.ST.Core.Empresa.Docs
+        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO LIKE 'H3%')")
+        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO LIKE 'H3%'")
+        pedidos = {docs.AlbV.GrabarCabecera("V", "H3A", "1", #12/3/2026#, #12/3/2026#, "H3C"),
+                   docs.AlbV.GrabarCabecera("V", "H3A", "0", #12/3/2026#, #12/3/2026#, "H3C"),
+                   docs.AlbV.GrabarCabecera("V", "H3B", "0", #12/4/2026#, #12/4/2026#, "H3C")}
+        b.Sql("UPDATE " & docs.TablaAlbVCab & " SET AGENTE='H3G' WHERE COD_TERCERO LIKE 'H3%'")
+        Dim m = b.Mostrar(New LorvaRa.FMain)
+        Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
+        Return Base027.Abierto("FAlbVLista")
+    End Function
+
+    Private Shared Function Filas(l As Form) As List(Of String)
+        Dim v = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV
+        Return Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)("COD_PEDIDO").ToString).ToList
+    End Function
+
+    <Fact>
+    Public Sub Lista_SelectoresYCalendariosDeLosFiltros_YRehacerLista()
+        Using b As New Base027
+            Dim p() As String = Nothing
+            Dim l = Lista(b, p)
+            ' Tipo, Cliente, Centro (of that customer) and Agente picked; the delivery dates from the calendar.
+            ElegirEnLista(b, "H3C")
+            Base027.Clic(Base027.Ctl(l, "BTipo"))
+            ElegirEnLista(b, "H3A")
+            Base027.Clic(Base027.Ctl(l, "BCliente"))
+            Dim centros As New List(Of String)
+            b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                  Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
+                                                  centros.AddRange(lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                                  lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "1").Selected = True
+                                                  Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
+                                              End Sub
+            Base027.Clic(Base027.Ctl(l, "BCentro"))
+            ElegirPersonal(b, "H3G")
+            Base027.Clic(Base027.Ctl(l, "BAgente"))
+            Fecha(b, #12/3/2026#)
+            Base027.Clic(Base027.Ctl(l, "BFEntregaIni"))
+            Fecha(b, #12/3/2026#)
+            Base027.Clic(Base027.Ctl(l, "BFEntregaFin"))
+            Assert.True("H3C|Clientes H3|H3A|0,1|1|H3G" = String.Join("|", Texto(l, "TTipo"), Texto(l, "LTipo"), Texto(l, "TCliente"), String.Join(",", centros), Texto(l, "TCentro"), Texto(l, "TAgente")), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(Format(#12/3/2026#, "d") & "|" & Format(#12/3/2026#, "d"), Texto(l, "TFEntregaIni") & "|" & Texto(l, "TFEntregaFin"))
+            ' Rehacer lista: the one order the filter leaves; Lista › Rehacer lista without the centre: both of H3A.
+            Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
+            Assert.Equal({p(0)}, Filas(l))
+            DirectCast(Base027.Ctl(l, "TCentro"), Control).Text = ""
+            Base027.Clic(Base027.Ctl(l, "RehacerListaMenuItem"))
+            Assert.Equal({p(0), p(1)}, Filas(l).OrderBy(Function(c) c).ToArray)
+            ' The other representatives, the delivery man, the route and the other dates.
+            For Each bt In {"BAgente2", "BAgente3", "BComercialInt"}
+                ElegirPersonal(b, "H3G")
+                Base027.Clic(Base027.Ctl(l, bt))
+            Next
+            ElegirPersonal(b, "H3R")
+            Base027.Clic(Base027.Ctl(l, "BRepart"))
+            ElegirEnLista(b, "H3T")
+            Base027.Clic(Base027.Ctl(l, "BRutas"))
+            Assert.Equal("H3G|H3G|H3G|H3R|H3T", String.Join("|", {"TAgente2", "TAgente3", "TComercialInt", "TRepart", "TRutas"}.Select(Function(t) Texto(l, t))))
+            Dim fechas = {"FPedidoIni", "FPedidoFin", "FCierreIni", "FCierreFin", "FConformacionIni", "FConformacionFin", "FExportacionIni", "FExportacionFin"}
+            For Each f In fechas
+                Fecha(b, #12/9/2026#)
+                Base027.Clic(Base027.Ctl(l, "B" & f))
+            Next
+            Assert.All(fechas, Sub(f) Assert.Equal(Format(#12/9/2026#, "d"), Texto(l, "T" & f)))
+        End Using
+    End Sub
+
+    ' The jobs the default printer (CUPS-PDF "PDF") has completed.
+    Private Shared Function Trabajos() As Integer
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
+    <Fact>
+    Public Sub Lista_CopiarEditarPrepararImprimirYCerrar()
+        Using b As New Base027
+            Dim p() As String = Nothing
+            Dim l = Lista(b, p)
+            DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "H3A"
+            DirectCast(Base027.Ctl(l, "TCentro"), Control).Text = "1"
+            Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
+            Dim v = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV
+            v.FocusedRowHandle = 0
+            v.SelectRow(0)
+            ' Copiar lista: titles, then the order, by tabs.
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(l, "TS_CopiarLista"))
+            Dim filas = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.True(filas.Length = 2 AndAlso filas(1).Split(CChar(vbTab)).Contains(p(0)), p(0) & " / " & filas.Length & " / " & String.Join(" / ", filas))
+            ' Editar: the order's editing window; Actual › Preparar: the same in preparation.
+            Base027.Clic(Base027.Ctl(l, "TS_Editar"))
+            Dim e = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
+            Assert.True(e IsNot Nothing AndAlso e._CodigoPedido = p(0) AndAlso e._EsPedido, String.Join(" / ", b.Dialogos.Vistos))
+            e.Close()
+            Base027.Clic(Base027.Ctl(l, "ActualPrepararMenuItem"))
+            e = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
+            Assert.True(e IsNot Nothing AndAlso e._CodigoPedido = p(0) AndAlso CBool(Base027.Ctl(e, "_Preparar")), String.Join(" / ", b.Dialogos.Vistos))
+            e.Close()
+            ' The print button: the open order printed (direct print) on the default printer.
+            Dim antes = Trabajos()
+            DirectCast(Base027.Ctl(l, "TSB_Imprimir"), ToolStripSplitButton).PerformButtonClick()
+            Dim fin = Now.AddSeconds(20)
+            Do While Trabajos() = antes AndAlso Now < fin
+                Base027.Pausa(500)
+            Loop
+            Assert.True(antes + 1 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            ' Lista › Cerrar pantalla.
+            Base027.Clic(Base027.Ctl(l, "CerrarPantallaToolStripMenuItem"))
+            Assert.True(l.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OtrasPantallas_SelectoresYCalendarios()
+        Using b As New Base027
+            Dim p() As String = Nothing
+            Dim m = Lista(b, p).MdiParent
+            ' Ventas › Agrupar albaranes en facturas: currency and agent filters.
+            Base027.Clic(Base027.Ctl(m, "VentasAlbVAgruparMenuItem"))
+            Dim a = Base027.Abierto("FAlbVAgruparEnFra")
+            ElegirEnLista(b, "EUR")
+            Base027.Clic(Base027.Ctl(a, "BDivisa"))
+            ElegirPersonal(b, "H3G")
+            Base027.Clic(Base027.Ctl(a, "BAgente"))
+            Assert.True("EUR|H3G" = Texto(a, "TDivisa") & "|" & Texto(a, "TAgente"), String.Join(" / ", b.Dialogos.Vistos))
+            a.Close()
+            ' Ventas › Lista de artículos a preparar: the planned closing and making dates.
+            Base027.Clic(Base027.Ctl(m, "VentasListaDeArticulosAPrepararMenuItem"))
+            Dim r = Base027.Abierto("FAlbVArticulosPedidos")
+            Dim fechas = {"CierrePrevIni", "CierrePrevFin", "PreparacionPrevIni", "PreparacionPrevFin"}
+            For Each f In fechas
+                Fecha(b, #12/10/2026#)
+                Base027.Clic(Base027.Ctl(r, "B" & f))
+            Next
+            Assert.All(fechas, Sub(f) Assert.Equal(Format(#12/10/2026#, "d"), Texto(r, "T" & f)))
+            r.Close()
+            ' Nuevo pedido de barquetas: the order date.
+            Base027.Clic(Base027.Ctl(m, "NuevoPedidoBarquetasToolStripMenuItem"))
+            Dim t = Base027.Abierto("FPedidoBarquetas")
+            Fecha(b, #12/10/2026#)
+            Base027.Clic(Base027.Ctl(t, "BFechaPedido"))
+            Assert.Equal(Format(#12/10/2026#, "d"), Texto(t, "TFechaPedido"))
+            t.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Editar_ElVehiculoElegidoSeGraba_YEnvasesCerrar()
+        Using b As New Base027
+            Dim p() As String = Nothing
+            Dim l = Lista(b, p)
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='H3X'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_VENTAS) VALUES ('H3X', 'Lomo H3', 1)")
+            Assert.NotEqual(0, b.ST.Core.Empresa.Docs.AlbV.GrabarLinea(p(0), #12/3/2026#, "H3X", "H3A", "1", "H3C", "", 1, 5.0, 4.0, 1, 5.0))
+            DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "H3A"
+            DirectCast(Base027.Ctl(l, "TCentro"), Control).Text = "1"
+            Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
+            Dim v = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV
+            v.FocusedRowHandle = 0
+            v.SelectRow(0)
+            Base027.Clic(Base027.Ctl(l, "TS_Editar"))
+            Dim e = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
+            ' The vehicle picked from its master, saved with the order.
+            ElegirEnLista(b, "H3V")
+            Base027.Clic(Base027.Ctl(e, "BVehiculo"))
+            Assert.Equal("H3V", Texto(e, "TVehiculo"))
+            Base027.Llamar(e, "TSB_Grabar_Click", Base027.Ctl(e, "TSB_Grabar"), EventArgs.Empty)
+            Assert.True("H3V" = b.Valor("SELECT VEHICULO FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & p(0) & "'"), String.Join(" / ", b.Dialogos.Vistos))
+            If Not e.IsDisposed Then e.Close()
+            ' Ventas › Envases: the types' Cerrar closes the screen.
+            Base027.Clic(Base027.Ctl(l.MdiParent, "VentasEnvasesMenuItem"))
+            Dim s = Base027.Abierto("FrmEnvases")
+            Assert.NotNull(s)
+            Base027.Clic(Base027.Ctl(s, "TSB_TiposCerrar"))
+            Assert.True(s.IsDisposed)
+        End Using
+    End Sub
+
+End Class
