@@ -313,6 +313,11 @@ Partial Public Class FAlbVEditar
         _core.Empresa.Vehiculos.WinPantallaSeleccionar(TVehiculo, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
     End Sub
 
+    ' The tariffs' key is company and tariff: the tariff code is the one written.
+    Private Sub BTarifa_Click(sender As System.Object, e As System.EventArgs) Handles BTarifa.Click
+        _core.Empresa.Tarifas.WinPantallaSeleccionar(TTarifa, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "Tarifa", False, Nothing, "")
+    End Sub
+
 
     ''' <summary>
     ''' Every agent button uses the same selector. Each writes into its own text box.

@@ -13,11 +13,11 @@ Public Class BotonesVentasTests
         Return DirectCast(Base027.Ctl(f, nombre), Control).Text
     End Function
 
-    ' A selection grid (FGridLista: third-party, type and master pickers) answered with one code.
+    ' A selection grid (FGridLista: third-party, type and master pickers) answered with the row holding a code.
     Private Shared Sub ElegirEnLista(b As Base027, codigo As String)
         b.Dialogos.Acciones("FGridLista") = Sub(f)
                                                 Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
-                                                Dim fila = Enumerable.Range(0, v.RowCount).FirstOrDefault(Function(i) v.GetDataRow(i)(0).ToString = codigo)
+                                                Dim fila = Enumerable.Range(0, v.RowCount).FirstOrDefault(Function(i) v.GetDataRow(i).ItemArray.Any(Function(c) c.ToString = codigo))
                                                 v.ClearSelection()
                                                 v.FocusedRowHandle = fila
                                                 v.SelectRow(fila)
@@ -211,10 +211,12 @@ Public Class BotonesVentasTests
     End Sub
 
     <Fact>
-    Public Sub Editar_ElVehiculoElegidoSeGraba_YEnvasesCerrar()
+    Public Sub Editar_VehiculoYTarifaElegidosSeGraban_YEnvasesCerrar()
         Using b As New Base027
             Dim p() As String = Nothing
             Dim l = Lista(b, p)
+            b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa='H3P'")
+            b.Sql("INSERT INTO TB_TARIFAS (Empresa, Tarifa, Descripcion, CH_ACTIVA) VALUES ('EMP1', 'H3P', 'Tarifa H3', 1)")
             b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='H3X'")
             b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_VENTAS) VALUES ('H3X', 'Lomo H3', 1)")
             Assert.NotEqual(0, b.ST.Core.Empresa.Docs.AlbV.GrabarLinea(p(0), #12/3/2026#, "H3X", "H3A", "1", "H3C", "", 1, 5.0, 4.0, 1, 5.0))
@@ -226,12 +228,14 @@ Public Class BotonesVentasTests
             v.SelectRow(0)
             Base027.Clic(Base027.Ctl(l, "TS_Editar"))
             Dim e = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
-            ' The vehicle picked from its master, saved with the order.
+            ' The vehicle and the tariff picked from their masters, saved with the order.
             ElegirEnLista(b, "H3V")
             Base027.Clic(Base027.Ctl(e, "BVehiculo"))
-            Assert.Equal("H3V", Texto(e, "TVehiculo"))
+            ElegirEnLista(b, "H3P")
+            Base027.Clic(Base027.Ctl(e, "BTarifa"))
+            Assert.Equal("H3V|H3P", Texto(e, "TVehiculo") & "|" & Texto(e, "TTarifa"))
             Base027.Llamar(e, "TSB_Grabar_Click", Base027.Ctl(e, "TSB_Grabar"), EventArgs.Empty)
-            Assert.True("H3V" = b.Valor("SELECT VEHICULO FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & p(0) & "'"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("H3V|H3P" = b.Valor("SELECT VEHICULO || '|' || Tarifa FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & p(0) & "'"), String.Join(" / ", b.Dialogos.Vistos))
             If Not e.IsDisposed Then e.Close()
             ' Ventas › Envases: the types' Cerrar closes the screen.
             Base027.Clic(Base027.Ctl(l.MdiParent, "VentasEnvasesMenuItem"))
