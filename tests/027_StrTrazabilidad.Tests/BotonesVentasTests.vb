@@ -120,6 +120,10 @@ Public Class BotonesVentasTests
             ElegirEnLista(b, "H3T")
             Base027.Clic(Base027.Ctl(l, "BRutas"))
             Assert.Equal("H3G|H3G|H3G|H3R|H3T", String.Join("|", {"TAgente2", "TAgente3", "TComercialInt", "TRepart", "TRutas"}.Select(Function(t) Texto(l, t))))
+            ' The list filters on them: only H3A's order of centre 0 has them.
+            b.Sql("UPDATE " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " SET AGENTE2='H3G', AGENTE3='H3G', COMERCIAL_INT='H3G', REPARTIDOR='H3R', COD_RUTA='H3T' WHERE COD_PEDIDO='" & p(1) & "'")
+            Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
+            Assert.Equal({p(1)}, Filas(l))
             Dim fechas = {"FPedidoIni", "FPedidoFin", "FCierreIni", "FCierreFin", "FConformacionIni", "FConformacionFin", "FExportacionIni", "FExportacionFin"}
             For Each f In fechas
                 Fecha(b, #12/9/2026#)

@@ -26,10 +26,17 @@ Namespace StrTrazabilidad
             f &= q.DimeFiltroSucesivo(TablaCab, "COD_TERCERO", TCliente.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "COD_CENTRO", TCentro.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "AGENTE", TAgente.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "AGENTE2", TAgente2.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "AGENTE3", TAgente3.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "COMERCIAL_INT", TComercialInt.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "REPARTIDOR", TRepart.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "COD_RUTA", TRutas.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "COD_FRA", TFactura.Text, False, False, ";")
             f &= q.CondicionFechas(TablaCab & ".FECHA_PEDIDO", TFPedidoIni.Text, TFPedidoFin.Text, True, False)
             f &= q.CondicionFechas(TablaCab & ".FECHA_ENTREGA", TFEntregaIni.Text, TFEntregaFin.Text, True, False)
             f &= q.CondicionFechas(TablaCab & ".FECHA_CIERRE", TFCierreIni.Text, TFCierreFin.Text, True, False)
+            f &= q.CondicionFechas(TablaCab & ".FE_CONFORMACION", TFConformacionIni.Text, TFConformacionFin.Text, True, False)
+            f &= q.CondicionFechas(TablaCab & ".FECHA_EXP", TFExportacionIni.Text, TFExportacionFin.Text, True, False)
             Dim ft As String = Utilidades.Filtros.DimeFiltro(CoFiltroTerceros.Text)
             If ft <> "" Then f &= " AND " & ft
             If TCodArticulo.Text <> "" Then
