@@ -189,6 +189,37 @@ Partial Public Class FDoc
         SW.Util.MostrarCalendario(TSegundaFecha)
     End Sub
 
+    ''' <summary>The "..." buttons pick the third party (its name beside it), its centre and the date.</summary>
+    Private Sub BTercero_Click(sender As Object, e As EventArgs) Handles BTercero.Click
+        If Not StrT.Datos.Terceros.SeleccionarTercerosPorTipo(TTercero, If(_EsCompra, "P", "C"), NoEditar:=True) Then Exit Sub
+        Dim Nombre As String = ""
+        _ST.Core.Empresa.Terceros.DimeTerceroCentro(_EsCompra, TTercero.Text, "", NombreTercero:=Nombre, PermitirInactivos:=PermitirInactivosMenuItem.Checked)
+        LTerceroNombre.Text = Nombre
+    End Sub
+
+    Private Sub BCentro_Click(sender As Object, e As EventArgs) Handles BCentro.Click
+        _ST.Core.Empresa.Centros.WinPantallaSeleccionarCentro(TCentro, TTercero.Text, "", If(_EsCompra, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Proveedor, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Cliente))
+    End Sub
+
+    Private Sub BFecha_Click(sender As Object, e As EventArgs) Handles BFecha.Click
+        SW.Util.MostrarCalendario(TFecha)
+    End Sub
+
+    ''' <summary>
+    ''' "Últimos precios" opens its menu: the current line's article's prices in delivery notes, for
+    ''' the third party and centre, for the third party, or for anyone.
+    ''' </summary>
+    Private Sub BUltimosPrecios_Click(sender As Object, e As EventArgs) Handles BUltimosPrecios.Click
+        ContextMenuUltimosPrecios.Show(BUltimosPrecios, New Point(0, BUltimosPrecios.Height))
+    End Sub
+
+    Private Sub UltimosPrecios_Click(sender As Object, e As EventArgs) Handles UltimosPreciosClienteCentroMenuItem.Click, UltimosPreciosClienteMenuItem.Click, UltimosPreciosArticuloMenuItem.Click
+        Dim Articulo As String = If(StrGrLineas.StrGr.CurrentRow Is Nothing, "", If(StrGrLineas.StrGr.CurrentRow.Cells(_ColCodigo).Value, "").ToString)
+        Dim Tercero As String = If(sender Is UltimosPreciosArticuloMenuItem, "", TTercero.Text)
+        Dim Centro As String = If(sender Is UltimosPreciosClienteCentroMenuItem, TCentro.Text, "")
+        If _EsCompra Then Doc.AlbC.PantallaUltimosPrecios(Articulo, "", Tercero, Centro) Else Doc.AlbV.PantallaUltimosPrecios(Articulo, "", Tercero, Centro)
+    End Sub
+
     ''' <summary>
     ''' "Actualizar datos de terceros y artículos": the third parties', centres' and articles' tables
     ''' that the lookups keep are read again, and the header shows the third party and centre as the

@@ -1,0 +1,89 @@
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' The buttons and menu items that nothing handled on the offers' document (FDoc), the deposit
+''' documents' list (FDepoDoc), the invoice (FFra) and the pork settlements' list (FLiquidaciones),
+''' clicked as FMain opens those screens.
+''' </summary>
+Public Class BotonesDocTests
+
+    ' A list window (FGrDatos) answered with the row of a code.
+    Private Shared Sub Elegir(b As Base027, codigo As String)
+        b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                              Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
+                                              lv.Items.Cast(Of ListViewItem).First(Function(x) x.Text = codigo).Selected = True
+                                              Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
+                                          End Sub
+    End Sub
+
+    ' The calendar (FrmPreguntarFecha) answered with a date.
+    Private Shared Sub Calendario(b As Base027, d As Date)
+        b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(f)
+                                                       DirectCast(Base027.Ctl(f, "TFecha"), Control).Text = Format(d, "d")
+                                                       f.DialogResult = DialogResult.OK
+                                                   End Sub
+    End Sub
+
+    Private Shared Function Texto(f As Form, nombre As String) As String
+        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
+    End Function
+
+    ' A new supplier offer from FMain (Compras › Ofertas): the supplier, its centre and the date
+    ' picked with the "..." buttons, then Últimos precios of the line's article for that supplier
+    ' and centre, for the supplier and for anyone (purchase notes of two suppliers).
+    <Fact>
+    Public Sub Oferta_PickersYUltimosPrecios()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H3P','Proveedores H3','P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'H3%'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('H3A','Carnes H3A','H3P','A'), ('H3B','Granja H3B','H3P','A')")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'H3%'")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H3P','H3A','01','Norte'), ('H3P','H3A','02','Sur')")
+            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO LIKE 'H3-%'")
+            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_PEDIDO LIKE 'H3-%'")
+            For Each p In {"H3-1|H3A|01|4.5", "H3-2|H3A|02|4.7", "H3-3|H3B|01|5.1"}
+                Dim c = p.Split("|"c)
+                b.Sql("INSERT INTO TB_ALBC_CAB (COD_PEDIDO,COD_TERCERO,TIPO_TERCERO,COD_CENTRO,FECHA_ENTREGA,DIVISA) VALUES ('" & c(0) & "','" & c(1) & "','H3P','" & c(2) & "','2026-12-01','EUR')")
+                b.Sql("INSERT INTO TB_ALBC_LIN (COD_PEDIDO,NUM_LINEA,COD_ARTICULO,PRECIO_DIV,UD_REAL,KG_REAL) VALUES ('" & c(0) & "',1,'H3L'," & c(3) & ",1,10)")
+            Next
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Llamar(m, "NuevaOfertaDeProveedorToolStripMenuItem_Click", m, EventArgs.Empty)
+            Dim f = Base027.Abierto("FDoc")
+            Elegir(b, "H3A")
+            Base027.Clic(Base027.Ctl(f, "BTercero"))
+            Base027.Pausa()
+            Assert.True("H3A" = Texto(f, "TTercero"), String.Join(vbLf, b.Dialogos.Vistos))
+            Assert.Equal("Carnes H3A", Texto(f, "LTerceroNombre"))
+            Elegir(b, "02")
+            Base027.Clic(Base027.Ctl(f, "BCentro"))
+            Base027.Pausa()
+            Assert.Equal("02", Texto(f, "TCentro"))
+            Calendario(b, New Date(2026, 12, 3))
+            Base027.Clic(Base027.Ctl(f, "BFecha"))
+            Base027.Pausa()
+            Assert.Equal(Format(New Date(2026, 12, 3), "d"), Texto(f, "TFecha"))
+
+            Dim lineas = DirectCast(Base027.Ctl(Base027.Ctl(f, "StrGrLineas"), "StrGr"), DataGridView)
+            Dim nueva = lineas.Rows.Add()
+            lineas.Rows(nueva).Cells(3).Value = "H3L"
+            lineas.CurrentCell = lineas.Rows(nueva).Cells(3)
+            Base027.Clic(Base027.Ctl(f, "BUltimosPrecios"))
+            Assert.True(DirectCast(Base027.Ctl(f, "ContextMenuUltimosPrecios"), ContextMenuStrip).Visible)
+            DirectCast(Base027.Ctl(f, "ContextMenuUltimosPrecios"), ContextMenuStrip).Close()
+            Dim precios = Function(item As String)
+                              Base027.Clic(Base027.Ctl(f, item))
+                              Dim g = Base027.Abierto("FGridLista")
+                              Dim v = DirectCast(Base027.Ctl(g, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                              Dim r = String.Join(" ", Enumerable.Range(0, v.RowCount).Select(Function(n) CDbl(v.GetDataRow(n)("Precio")).ToString("0.0", Globalization.CultureInfo.InvariantCulture)).OrderBy(Function(x) x))
+                              g.Close()
+                              Return r
+                          End Function
+            Assert.Equal("4.7", precios("UltimosPreciosClienteCentroMenuItem"))
+            Assert.Equal("4.5 4.7", precios("UltimosPreciosClienteMenuItem"))
+            Assert.Equal("4.5 4.7 5.1", precios("UltimosPreciosArticuloMenuItem"))
+            f.Close()
+        End Using
+    End Sub
+
+End Class
