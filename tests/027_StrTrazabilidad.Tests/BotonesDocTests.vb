@@ -86,4 +86,84 @@ Public Class BotonesDocTests
         End Using
     End Sub
 
+    ' A deposit entry of two weighings for customer H3D (type H3C), as DepositoTests makes it from
+    ' FMain's "Entrada a depósito", then FMain's list of deposit documents: its filters picked with
+    ' the "..." buttons leave the entry alone; its lines, deleted, are rebuilt from its elements
+    ' by "Recalcular líneas según el detalle"; "Mostrar ficha de cliente" opens the customer's card.
+    <Fact>
+    Public Sub Depositos_FiltrosRecalcularYFicha()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3C'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H3C','Clientes H3','C')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H3D'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('H3D','Cliente H3D','H3C','A')")
+            b.Sql("DELETE FROM TB_DEPO_TIPO WHERE TIPO_DEPO='H3'")
+            b.Sql("INSERT INTO TB_DEPO_TIPO (CODIGO_DEPOSITO,TIPO_DEPO) VALUES ('H3','H3')")
+            b.Sql("DELETE FROM TB_DEPO_TIPOS_MOV WHERE TIPO='E'")
+            b.Sql("INSERT INTO TB_DEPO_TIPOS_MOV (TIPO,DESCRIPCION) VALUES ('E','Entrada')")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod As String = ""
+            b.Dialogos.Acciones("FEdicion") = Sub(f)
+                                                  Dim layout = DirectCast(Base027.Ctl(f, "StrLayout"), NorsaNia.__Layout)
+                                                  For Each v In {"COD_DEPO|DE-H3D", "TIPO_DOC|E", "SERIE|DE", "TIPO_TERCERO|H3C", "COD_TERCERO|H3D", "COD_CENTRO|1"}
+                                                      layout.DimeControl(v.Split("|"c)(0)).Text = v.Split("|"c)(1)
+                                                  Next
+                                                  Assert.True(layout.Grabar())
+                                                  f.DialogResult = DialogResult.OK
+                                                  f.Close()
+                                              End Sub
+            b.Dialogos.Acciones("FOpPesaje") = Sub(f)
+                                                   cod = CStr(Base027.Ctl(f, "z_CodDeposito"))
+                                                   StrTrazabilidad.StrT.Doc.Depo.GrabarElemDeposito(cod, Today, "A1", "Jamón", 20, 520, 10, "U1",,,, True)
+                                                   StrTrazabilidad.StrT.Doc.Depo.GrabarElemDeposito(cod, Today, "A2", "Paleta", 10, 310, 5, "U1",,,, True)
+                                                   f.Close()
+                                               End Sub
+            Base027.Llamar(m, "EntradaADepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
+            Assert.True(cod <> "", String.Join(vbLf, b.Dialogos.Vistos))
+            ' The deposit type and the date (the header window leaves it empty) that the filters look for.
+            b.Sql("UPDATE TB_DEPO_CAB SET TIPO_DEPO='H3', FECHA='" & Format(Today, "yyyy-MM-dd") & " 10:00:00' WHERE COD_DEPO='" & cod & "'")
+            Dim kilos = b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'")
+
+            Base027.Llamar(m, "ListaDocumentosMenuItem_Click", m, EventArgs.Empty)
+            Dim l = Base027.Abierto("FDepoDoc")
+            For Each p In {"BTipoTercero|H3C|TTipoTercero", "BTercero|H3D|TTercero", "BTipoDepo|H3|TTipoDepo", "BTipoMov|E|TTipoMov"}
+                Dim c = p.Split("|"c)
+                Elegir(b, c(1))
+                Base027.Clic(Base027.Ctl(l, c(0)))
+                Base027.Pausa()
+                Assert.True(c(1) = Texto(l, c(2)), p & ": " & String.Join(vbLf, b.Dialogos.Vistos))
+            Next
+            For Each n In {0, 1, 2, 3}
+                Calendario(b, Today.AddDays(n))
+                Base027.Clic(Base027.Ctl(l, "BFecha_" & n))
+                Base027.Pausa()
+                Assert.Equal(Format(Today.AddDays(n), "d"), Texto(l, "TFecha_" & n))
+            Next
+            ' The end-date boxes emptied (an open entry has none), the list rebuilt with the rest.
+            DirectCast(Base027.Ctl(l, "TFecha_2"), Control).Text = ""
+            DirectCast(Base027.Ctl(l, "TFecha_3"), Control).Text = ""
+            Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+            Dim gv = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
+            Assert.Equal(1, gv.RowCount)
+            Assert.Equal(cod, gv.GetDataRow(0)("COD_DEPO").ToString)
+            gv.FocusedRowHandle = 0
+
+            b.Sql("DELETE FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'")
+            Base027.Clic(Base027.Ctl(l, "RecalcularLíneasSegunDetalleMenuItem"))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal(kilos, b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal("2", Texto(l, "LNRegistrosLin"))
+
+            Dim ficha = ""
+            b.Dialogos.Acciones("FTercero") = Sub(t)
+                                                  ficha = CStr(Base027.Ctl(t, "_CodTercero"))
+                                                  t.Close()
+                                              End Sub
+            Base027.Clic(Base027.Ctl(l, "MostrarFichaDeClienteMenuItem"))
+            Base027.Pausa()
+            Assert.True("H3D" = ficha, String.Join(vbLf, b.Dialogos.Vistos))
+            l.Close()
+        End Using
+    End Sub
+
 End Class

@@ -73,6 +73,37 @@ Namespace StrTrazabilidad
             StrT.Doc.Depo.PantallaConceptos(CodDepoActual)
         End Sub
 
+        ''' <summary>Rebuilds the current document's lines from its elements (the detail) and shows them.</summary>
+        Private Sub RecalcularLineas_Click(sender As Object, e As EventArgs) Handles RecalcularLíneasSegunDetalleMenuItem.Click
+            If CodDepoActual <> "" AndAlso StrT.Doc.Depo.RecalcularLineasDoc(CodDepoActual) Then RehacerLista()
+        End Sub
+
+        Private Sub MostrarFichaDeCliente_Click(sender As Object, e As EventArgs) Handles MostrarFichaDeClienteMenuItem.Click
+            Dim r = GridView1.GetFocusedDataRow()
+            If r IsNot Nothing Then StrT.Datos.Terceros.PantallaEditar(r("COD_TERCERO").ToString)
+        End Sub
+
+        ''' <summary>The filters' "..." buttons pick the deposit and movement types, the third party's type and the third party, and the dates.</summary>
+        Private Sub BTipoDepo_Click(sender As Object, e As EventArgs) Handles BTipoDepo.Click
+            StrT.Doc.Depo.SeleccionarTipoDeposito(TTipoDepo)
+        End Sub
+
+        Private Sub BTipoMov_Click(sender As Object, e As EventArgs) Handles BTipoMov.Click
+            StrT.Doc.Depo.SeleccionarTipoMovimiento(TTipoMov)
+        End Sub
+
+        Private Sub BTipoTercero_Click(sender As Object, e As EventArgs) Handles BTipoTercero.Click
+            StrT.Doc.Depo.SeleccionarTipoTercero(TTipoTercero)
+        End Sub
+
+        Private Sub BTercero_Click(sender As Object, e As EventArgs) Handles BTercero.Click
+            StrT.Doc.Depo.SeleccionarTercero(TTercero, TTipoTercero.Text)
+        End Sub
+
+        Private Sub BFecha_Click(sender As Object, e As EventArgs) Handles BFecha_0.Click, BFecha_1.Click, BFecha_2.Click, BFecha_3.Click
+            SW.Util.MostrarCalendario(If(sender Is BFecha_0, TFecha_0, If(sender Is BFecha_1, TFecha_1, If(sender Is BFecha_2, TFecha_2, TFecha_3))))
+        End Sub
+
         Private Sub Cerrar_Click(sender As Object, e As EventArgs) Handles TSB_Cerrar.Click, CerrarPantallaToolStripMenuItem.Click
             Close()
         End Sub
