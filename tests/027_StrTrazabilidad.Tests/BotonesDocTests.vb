@@ -166,4 +166,41 @@ Public Class BotonesDocTests
         End Using
     End Sub
 
+    ' The invoice of a closed note (FacturacionTests' set-up) opened from FMain's invoice list:
+    ' Factura › Recalcular totals it again. Then FMain's pork settlements: the list's "Imprimir
+    ' listado" button opens the list's print preview, as the Lista menu's item does.
+    <Fact>
+    Public Sub FacturaRecalcularYLiquidacionesImprimirListado()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, "CH33"}), String())
+            Dim fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
+            Assert.NotEqual("", fra)
+            Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
+            Dim l = Base027.Abierto("FFrasLista")
+            DirectCast(Base027.Ctl(l, "TTercero"), TextBox).Text = "CH33"
+            Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+            DirectCast(Base027.Ctl(l, "GridView1"), GridView).FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
+            Dim f = Base027.Abierto("FFra")
+            b.Sql("UPDATE TB_CABFACT SET TOTAL_DIV=0 WHERE COD_FACTURA='" & fra & "'")
+            Base027.Clic(Base027.Ctl(f, "RecalcularToolStripMenuItem"))
+            Assert.Equal("6.05", b.Valor("SELECT TOTAL_DIV FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            f.Close()
+            l.Close()
+
+            Base027.Clic(Base027.Ctl(m, "MatPLiquidacionesMenuItem"))
+            Dim q = Base027.Abierto("FLiquidaciones")
+            Dim vista = ""
+            b.Dialogos.Acciones("PrintPreviewDialog") = Sub(v)
+                                                            vista = DirectCast(v, PrintPreviewDialog).Document.DocumentName
+                                                            v.Close()
+                                                        End Sub
+            Base027.Clic(Base027.Ctl(q, "TSB_ImprimirLista"))
+            Base027.Pausa()
+            Assert.True("LIQUIDACIONES" = vista, String.Join(" / ", b.Dialogos.Vistos))
+            q.Close()
+        End Using
+    End Sub
+
 End Class

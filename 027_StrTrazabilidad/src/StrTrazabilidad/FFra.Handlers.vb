@@ -33,7 +33,7 @@ Namespace StrTrazabilidad
             If StrT.Doc.Fra.BorrarLinea(EsCompra, CodFra, CInt(Id), False, True, False) Then Recalcular()
         End Sub
 
-        Private Sub BCalc_Click(sender As Object, e As EventArgs) Handles BCalc.Click
+        Private Sub BCalc_Click(sender As Object, e As EventArgs) Handles BCalc.Click, RecalcularToolStripMenuItem.Click
             Recalcular()
         End Sub
 

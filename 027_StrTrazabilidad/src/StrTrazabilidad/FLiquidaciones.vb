@@ -433,7 +433,7 @@ Public Class FLiquidaciones
             SW.Util.MostrarError(ex, "")
         End Try
     End Sub
-    Private Sub MeImprimirLista_Click(sender As Object, e As EventArgs) Handles MeImprimirLista.Click
+    Private Sub MeImprimirLista_Click(sender As Object, e As EventArgs) Handles MeImprimirLista.Click, TSB_ImprimirLista.Click
         SW.Form.Control.LV.Imprimir(LV, "LIQUIDACIONES", "", "", Nothing)
     End Sub
     Private Sub StrInformesMenuItem_Click(sender As Object, e As EventArgs) Handles StrInformesMenuItem.Click
