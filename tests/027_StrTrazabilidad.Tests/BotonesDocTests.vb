@@ -89,7 +89,8 @@ Public Class BotonesDocTests
     ' A deposit entry of two weighings for customer H3D (type H3C), as DepositoTests makes it from
     ' FMain's "Entrada a depósito", then FMain's list of deposit documents: its filters picked with
     ' the "..." buttons leave the entry alone; its lines, deleted, are rebuilt from its elements
-    ' by "Recalcular líneas según el detalle"; "Mostrar ficha de cliente" opens the customer's card.
+    ' by "Recalcular líneas según el detalle"; "Mostrar ficha de cliente" opens the customer's card;
+    ' Copiar lista and Imprimir listado take the grid of the page in view.
     <Fact>
     Public Sub Depositos_FiltrosRecalcularYFicha()
         Using b As New Base027
@@ -146,6 +147,24 @@ Public Class BotonesDocTests
             Dim gv = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
             Assert.Equal(1, gv.RowCount)
             Assert.Equal(cod, gv.GetDataRow(0)("COD_DEPO").ToString)
+            ' Copiar lista copies the grid of the page in view; Imprimir listado prints it (CUPS-PDF).
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(l, "CopiarListaToolStripMenuItem"))
+            Assert.Equal(2, Clipboard.GetText().Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).Length)
+            Assert.Contains(cod, Clipboard.GetText())
+            Dim pestanas = DirectCast(Base027.Ctl(l, "XtraTabControl1"), DevExpress.XtraTab.XtraTabControl)
+            pestanas.SelectedTabPage = DirectCast(Base027.Ctl(l, "XtraTabPageLin"), DevExpress.XtraTab.XtraTabPage)
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(l, "TSB_Copiar"))
+            Assert.Equal(3, Clipboard.GetText().Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).Length)
+            pestanas.SelectedTabPage = DirectCast(Base027.Ctl(l, "XtraTabPageCab"), DevExpress.XtraTab.XtraTabPage)
+            Dim antes = Trabajos()
+            Base027.Clic(Base027.Ctl(l, "TSB_Imprimir"))
+            Dim fin = Now.AddSeconds(20)
+            Do While Trabajos() = antes AndAlso Now < fin
+                Base027.Pausa(500)
+            Loop
+            Assert.True(antes + 1 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
             gv.FocusedRowHandle = 0
 
             b.Sql("DELETE FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'")
@@ -202,5 +221,13 @@ Public Class BotonesDocTests
             q.Close()
         End Using
     End Sub
+
+    ' The jobs the default printer (CUPS-PDF) has completed.
+    Private Shared Function Trabajos() As Integer
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
 
 End Class

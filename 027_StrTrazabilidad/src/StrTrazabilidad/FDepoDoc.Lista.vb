@@ -7,6 +7,8 @@ Namespace StrTrazabilidad
     Partial Public Class FDepoDoc
 
         Private Sub FDepoDoc_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+            _StrGrid = New DorraLor.XtraGridManager(GridControl1, _Sesion.Db)
+            _StrGridLin = New DorraLor.XtraGridManager(GridControl2, _Sesion.Db)
             RehacerLista()
         End Sub
 
@@ -71,6 +73,15 @@ Namespace StrTrazabilidad
 
         Private Sub Conceptos_Click(sender As Object, e As EventArgs) Handles ConceptosAFacturarMenuItem.Click
             StrT.Doc.Depo.PantallaConceptos(CodDepoActual)
+        End Sub
+
+        ''' <summary>Copies or prints the grid of the page in view (the documents or their lines).</summary>
+        Private Sub Copiar_Click(sender As Object, e As EventArgs) Handles TSB_Copiar.Click, CopiarListaToolStripMenuItem.Click
+            If XtraTabControl1.SelectedTabPage Is XtraTabPageLin Then _StrGridLin.Copiar() Else _StrGrid.Copiar()
+        End Sub
+
+        Private Sub Imprimir_Click(sender As Object, e As EventArgs) Handles TSB_Imprimir.Click
+            If XtraTabControl1.SelectedTabPage Is XtraTabPageLin Then _StrGridLin.Imprimir(False) Else _StrGrid.Imprimir(False)
         End Sub
 
         ''' <summary>Rebuilds the current document's lines from its elements (the detail) and shows them.</summary>
