@@ -90,7 +90,8 @@ Public Class BotonesDocTests
     ' FMain's "Entrada a depósito", then FMain's list of deposit documents: its filters picked with
     ' the "..." buttons leave the entry alone; its lines, deleted, are rebuilt from its elements
     ' by "Recalcular líneas según el detalle"; "Mostrar ficha de cliente" opens the customer's card;
-    ' Copiar lista and Imprimir listado take the grid of the page in view.
+    ' Copiar lista and Imprimir listado take the grid of the page in view; Selección › Cambiar sets
+    ' a field of the selected documents.
     <Fact>
     Public Sub Depositos_FiltrosRecalcularYFicha()
         Using b As New Base027
@@ -181,6 +182,27 @@ Public Class BotonesDocTests
             Base027.Clic(Base027.Ctl(l, "MostrarFichaDeClienteMenuItem"))
             Base027.Pausa()
             Assert.True("H3D" = ficha, String.Join(vbLf, b.Dialogos.Vistos))
+
+            ' Selección › Cambiar › Otro campo, then Cambiar cliente, on the selected document: the
+            ' field and the values typed in, the change confirmed.
+            Dim respuestas As New Queue(Of String)({"REF_TERCERO", "R33", "H3E"})
+            Dim responder As Action(Of Form) = Sub(w)
+                                                   CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = respuestas.Dequeue
+                                                   If respuestas.Count > 0 Then b.Dialogos.Acciones("XF_Inputbox") = responder
+                                                   If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
+                                               End Sub
+            b.Dialogos.Acciones("XF_Inputbox") = responder
+            b.Dialogos.Respuesta = DialogResult.Yes
+            gv.SelectRow(0)
+            Base027.Clic(Base027.Ctl(l, "SelCambiarOtroCampoMenuItem"))
+            Base027.Pausa()
+            Assert.True("R33" = b.Valor("SELECT REF_TERCERO FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"), String.Join(vbLf, b.Dialogos.Vistos))
+            gv.SelectRow(0)
+            Base027.Clic(Base027.Ctl(l, "SelCambiarClienteMenuItem"))
+            Base027.Pausa()
+            Assert.Equal("H3E", b.Valor("SELECT COD_TERCERO FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+            ' The list, still filtered on H3D, no longer shows it.
+            Assert.Equal(0, gv.RowCount)
             l.Close()
         End Using
     End Sub

@@ -94,6 +94,16 @@ Namespace StrTrazabilidad
             If r IsNot Nothing Then StrT.Datos.Terceros.PantallaEditar(r("COD_TERCERO").ToString)
         End Sub
 
+        ''' <summary>Selección › Cambiar: the selected documents' customer, or a field asked for, set to the value asked for.</summary>
+        Private Sub SelCambiarCliente_Click(sender As Object, e As EventArgs) Handles SelCambiarClienteMenuItem.Click
+            If StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion, "TB_DEPO_CAB", "COD_TERCERO", "Cliente", True, CampoId:="COD_DEPO") > 0 Then RehacerLista()
+        End Sub
+
+        Private Sub SelCambiarOtroCampo_Click(sender As Object, e As EventArgs) Handles SelCambiarOtroCampoMenuItem.Click
+            Dim Campo As String = ""
+            If SW.Util.StrInputBox("Campo cuyo valor desea cambiar", Campo) AndAlso StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion, "TB_DEPO_CAB", Campo, "", True, CampoId:="COD_DEPO") > 0 Then RehacerLista()
+        End Sub
+
         ''' <summary>The filters' "..." buttons pick the deposit and movement types, the third party's type and the third party, and the dates.</summary>
         Private Sub BTipoDepo_Click(sender As Object, e As EventArgs) Handles BTipoDepo.Click
             StrT.Doc.Depo.SeleccionarTipoDeposito(TTipoDepo)
