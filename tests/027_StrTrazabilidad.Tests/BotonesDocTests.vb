@@ -86,6 +86,26 @@ Public Class BotonesDocTests
         End Using
     End Sub
 
+    ' A new customer offer from FMain (Ventas › Ofertas): Riesgo shows the customer's credit and risk.
+    <Fact>
+    Public Sub OfertaCliente_RiesgoMuestraElCreditoDelCliente()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_CREDITOS WHERE COD_TERCERO='H3K'")
+            b.Sql("INSERT INTO TB_CREDITOS (COD_TERCERO,Empresa,IMP_CONCEDIDO,TOTAL_RIESGO,DIAS_PMC,IMPAGADO) VALUES ('H3K','EMP1',0,120,30,0)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Llamar(m, "OfeCNuevaMenuItem_Click", m, EventArgs.Empty)
+            Dim f = Base027.Abierto("FDoc")
+            DirectCast(Base027.Ctl(f, "TTercero"), Control).Text = "H3K"
+            Base027.Clic(Base027.Ctl(f, "TSB_Credito"))
+            Base027.Pausa()
+            Dim aviso = b.Dialogos.Vistos.LastOrDefault(Function(v) v.Contains("RIESGO ADMISIBLE DEL CLIENTE:H3K"))
+            Assert.True(aviso IsNot Nothing, String.Join(vbLf, b.Dialogos.Vistos))
+            Assert.Contains("RIESGO FACTURAS:" & Format(120, b.ST.Core.FormatoEur), aviso)
+            Assert.Contains("DIAS P.M.COBRO: 30", aviso)
+            f.Close()
+        End Using
+    End Sub
+
     ' A deposit entry of two weighings for customer H3D (type H3C), as DepositoTests makes it from
     ' FMain's "Entrada a depósito", then FMain's list of deposit documents: its filters picked with
     ' the "..." buttons leave the entry alone; its lines, deleted, are rebuilt from its elements

@@ -205,6 +205,11 @@ Partial Public Class FDoc
         SW.Util.MostrarCalendario(TFecha)
     End Sub
 
+    ''' <summary>"Riesgo" shows the third party's credit granted and risk (the customers' risk check, with its information).</summary>
+    Private Sub TSB_Credito_Click(sender As Object, e As EventArgs) Handles TSB_Credito.Click
+        _ST.Core.Empresa.Clientes.ComprobarRiesgoCliente(TTercero.Text, True)
+    End Sub
+
     ''' <summary>
     ''' "Últimos precios" opens its menu: the current line's article's prices in delivery notes, for
     ''' the third party and centre, for the third party, or for anyone.
