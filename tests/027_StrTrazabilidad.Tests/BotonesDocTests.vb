@@ -110,7 +110,8 @@ Public Class BotonesDocTests
     ' FMain's "Entrada a depósito", then FMain's list of deposit documents: its filters picked with
     ' the "..." buttons leave the entry alone; its lines, deleted, are rebuilt from its elements
     ' by "Recalcular líneas según el detalle"; "Mostrar ficha de cliente" opens the customer's card;
-    ' Copiar lista and Imprimir listado take the grid of the page in view; Selección › Cambiar sets
+    ' Copiar lista and Imprimir listado take the grid of the page in view, Exportar a archivo de texto
+    ' the documents' one; Selección › Cambiar sets
     ' a field of the selected documents.
     <Fact>
     Public Sub Depositos_FiltrosRecalcularYFicha()
@@ -186,6 +187,20 @@ Public Class BotonesDocTests
                 Base027.Pausa(500)
             Loop
             Assert.True(antes + 1 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            ' Filtro actual › Exportar a archivo de texto: the list to the file named in the dialog.
+            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "h33doc_depo.txt")
+            IO.File.Delete(archivo)
+            b.Dialogos.Acciones("DialogForm") = Sub(d)
+                                                    Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                                    Dim fd = d.GetType.GetField("owner", bf).GetValue(d)
+                                                    DirectCast(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(fd), ComboBox).Text = archivo
+                                                    DirectCast(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(fd), Button).PerformClick()
+                                                End Sub
+            Base027.Clic(Base027.Ctl(l, "ExportarFiltroActualAArchivoDeTextoMenuItem"))
+            Base027.Pausa()
+            Assert.True(IO.File.Exists(archivo), String.Join(vbLf, b.Dialogos.Vistos))
+            Assert.Contains(cod, IO.File.ReadAllText(archivo))
+            IO.File.Delete(archivo)
             gv.FocusedRowHandle = 0
 
             b.Sql("DELETE FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'")

@@ -84,6 +84,11 @@ Namespace StrTrazabilidad
             If XtraTabControl1.SelectedTabPage Is XtraTabPageLin Then _StrGridLin.Imprimir(False) Else _StrGrid.Imprimir(False)
         End Sub
 
+        ''' <summary>Filtro actual › Exportar a archivo de texto: the documents the filters leave, to the file chosen.</summary>
+        Private Sub ExportarFiltroActual_Click(sender As Object, e As EventArgs) Handles ExportarFiltroActualAArchivoDeTextoMenuItem.Click
+            _StrGrid.Exportar(DorraLor.XtraGridManager.TiposExportacion.TXT)
+        End Sub
+
         ''' <summary>Rebuilds the current document's lines from its elements (the detail) and shows them.</summary>
         Private Sub RecalcularLineas_Click(sender As Object, e As EventArgs) Handles RecalcularLíneasSegunDetalleMenuItem.Click
             If CodDepoActual <> "" AndAlso StrT.Doc.Depo.RecalcularLineasDoc(CodDepoActual) Then RehacerLista()
