@@ -7,6 +7,8 @@ Namespace StrTrazabilidad
     Partial Public Class FDepoDoc
 
         Private Sub FDepoDoc_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+            _StrGrid = New DorraLor.XtraGridManager(GridControl1, _Sesion.Db)
+            _StrGridLin = New DorraLor.XtraGridManager(GridControl2, _Sesion.Db)
             RehacerLista()
         End Sub
 
@@ -71,6 +73,61 @@ Namespace StrTrazabilidad
 
         Private Sub Conceptos_Click(sender As Object, e As EventArgs) Handles ConceptosAFacturarMenuItem.Click
             StrT.Doc.Depo.PantallaConceptos(CodDepoActual)
+        End Sub
+
+        ''' <summary>Copies or prints the grid of the page in view (the documents or their lines).</summary>
+        Private Sub Copiar_Click(sender As Object, e As EventArgs) Handles TSB_Copiar.Click, CopiarListaToolStripMenuItem.Click
+            If XtraTabControl1.SelectedTabPage Is XtraTabPageLin Then _StrGridLin.Copiar() Else _StrGrid.Copiar()
+        End Sub
+
+        Private Sub Imprimir_Click(sender As Object, e As EventArgs) Handles TSB_Imprimir.Click
+            If XtraTabControl1.SelectedTabPage Is XtraTabPageLin Then _StrGridLin.Imprimir(False) Else _StrGrid.Imprimir(False)
+        End Sub
+
+        ''' <summary>Filtro actual › Exportar a archivo de texto: the documents the filters leave, to the file chosen.</summary>
+        Private Sub ExportarFiltroActual_Click(sender As Object, e As EventArgs) Handles ExportarFiltroActualAArchivoDeTextoMenuItem.Click
+            _StrGrid.Exportar(DorraLor.XtraGridManager.TiposExportacion.TXT)
+        End Sub
+
+        ''' <summary>Rebuilds the current document's lines from its elements (the detail) and shows them.</summary>
+        Private Sub RecalcularLineas_Click(sender As Object, e As EventArgs) Handles RecalcularLíneasSegunDetalleMenuItem.Click
+            If CodDepoActual <> "" AndAlso StrT.Doc.Depo.RecalcularLineasDoc(CodDepoActual) Then RehacerLista()
+        End Sub
+
+        Private Sub MostrarFichaDeCliente_Click(sender As Object, e As EventArgs) Handles MostrarFichaDeClienteMenuItem.Click
+            Dim r = GridView1.GetFocusedDataRow()
+            If r IsNot Nothing Then StrT.Datos.Terceros.PantallaEditar(r("COD_TERCERO").ToString)
+        End Sub
+
+        ''' <summary>Selección › Cambiar: the selected documents' customer, or a field asked for, set to the value asked for.</summary>
+        Private Sub SelCambiarCliente_Click(sender As Object, e As EventArgs) Handles SelCambiarClienteMenuItem.Click
+            If StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion, "TB_DEPO_CAB", "COD_TERCERO", "Cliente", True, CampoId:="COD_DEPO") > 0 Then RehacerLista()
+        End Sub
+
+        Private Sub SelCambiarOtroCampo_Click(sender As Object, e As EventArgs) Handles SelCambiarOtroCampoMenuItem.Click
+            Dim Campo As String = ""
+            If SW.Util.StrInputBox("Campo cuyo valor desea cambiar", Campo) AndAlso StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion, "TB_DEPO_CAB", Campo, "", True, CampoId:="COD_DEPO") > 0 Then RehacerLista()
+        End Sub
+
+        ''' <summary>The filters' "..." buttons pick the deposit and movement types, the third party's type and the third party, and the dates.</summary>
+        Private Sub BTipoDepo_Click(sender As Object, e As EventArgs) Handles BTipoDepo.Click
+            StrT.Doc.Depo.SeleccionarTipoDeposito(TTipoDepo)
+        End Sub
+
+        Private Sub BTipoMov_Click(sender As Object, e As EventArgs) Handles BTipoMov.Click
+            StrT.Doc.Depo.SeleccionarTipoMovimiento(TTipoMov)
+        End Sub
+
+        Private Sub BTipoTercero_Click(sender As Object, e As EventArgs) Handles BTipoTercero.Click
+            StrT.Doc.Depo.SeleccionarTipoTercero(TTipoTercero)
+        End Sub
+
+        Private Sub BTercero_Click(sender As Object, e As EventArgs) Handles BTercero.Click
+            StrT.Doc.Depo.SeleccionarTercero(TTercero, TTipoTercero.Text)
+        End Sub
+
+        Private Sub BFecha_Click(sender As Object, e As EventArgs) Handles BFecha_0.Click, BFecha_1.Click, BFecha_2.Click, BFecha_3.Click
+            SW.Util.MostrarCalendario(If(sender Is BFecha_0, TFecha_0, If(sender Is BFecha_1, TFecha_1, If(sender Is BFecha_2, TFecha_2, TFecha_3))))
         End Sub
 
         Private Sub Cerrar_Click(sender As Object, e As EventArgs) Handles TSB_Cerrar.Click, CerrarPantallaToolStripMenuItem.Click
