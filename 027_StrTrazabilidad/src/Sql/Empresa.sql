@@ -4465,6 +4465,7 @@ CREATE TABLE TB_MOVIMIENTOS_CAJA (
 );
 
 CREATE TABLE TB_OBSERVACIONES (
+    ID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     DOCUMENTO varchar(50),
     DESCRIPCION varchar(100),
     OBSERVACION text
@@ -5864,6 +5865,12 @@ CREATE TABLE ZE_EXPORT_SECC (
     MAX_LINEAS varchar(50),
     ISQL text,
     PRIMARY KEY (CODIGO, SECCION)
+);
+
+CREATE TABLE ZI_Informes (
+    Informe varchar(50),
+    Nombre varchar(100),
+    Capitulo varchar(50)
 );
 
 CREATE TABLE ZX_Campos (

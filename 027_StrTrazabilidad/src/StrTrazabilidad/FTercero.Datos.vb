@@ -20,6 +20,8 @@ Namespace StrTrazabilidad
                     Text = "Ficha de tercero " & _CodTercero
                 End If
                 _FormDatos = New DorraLor.__XtraForm.__Datos(Me, "T", dr, LCampo)
+                ' The links of the third party (as its master's links panel keeps them): BVinculos opens their menu.
+                _Vinculos = New DorraLor.__Vinculos(_Sesion.Db, BVinculos, "M_" & _ST.Core.Empresa.Terceros.NombreMaestro, If(_EsNuevo, "", _CodTercero & ""), True, True, "UT_Vinculos", "{RutaVinculos}")
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")
             End Try

@@ -21,6 +21,120 @@ Namespace StrTrazabilidad
             ClNexus.PantallaCarteraTercero(_CodTercero, "C.COBPAG='C' AND C.RECIBIR='T'", "Pendiente recibir")
         End Sub
 
+        ' The "..." of the card pick the code of the box beside them, as the same boxes of the lists and documents do.
+        Private Sub BTipoCliente_Click(sender As Object, e As EventArgs) Handles BTipoCliente.Click
+            _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(TTipoCliente, False, "C")
+        End Sub
+
+        Private Sub BTipoP_Click(sender As Object, e As EventArgs) Handles BTipoP.Click
+            _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(TTipoP, False, "P")
+        End Sub
+
+        Private Sub BAgente_Click(sender As Object, e As EventArgs) Handles BAgente.Click, BAgente2.Click, BAgente3.Click, BComInterno.Click
+            Dim t As TextBox = Controls.Find("T" & CType(sender, Control).Name.Substring(1), True).FirstOrDefault
+            If t IsNot Nothing Then _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(t, False)
+        End Sub
+
+        Private Sub BTarifa_Click(sender As Object, e As EventArgs) Handles BTarifa.Click
+            StrT.Datos.Tarifas.Seleccionar(TTarifa, False, "", "Seleccione tarifa", "V")
+        End Sub
+
+        Private Sub BTarifaPro_Click(sender As Object, e As EventArgs) Handles BTarifaPro.Click
+            StrT.Datos.Tarifas.Seleccionar(TTarifaPro, False, "", "Seleccione tarifa", "C")
+        End Sub
+
+        Private Sub BTarifaPVP_Click(sender As Object, e As EventArgs) Handles BTarifaPVP.Click
+            StrT.Datos.Tarifas.Seleccionar(TTarifaPVP, False, "", "Seleccione tarifa", "")
+        End Sub
+
+        Private Sub BFormaPago_Click(sender As Object, e As EventArgs) Handles BFormaPago.Click
+            StrT.Datos.FormasPago.Seleccionar(TFormaPago)
+        End Sub
+
+        Private Sub BFormaPagoPro_Click(sender As Object, e As EventArgs) Handles BFormaPagoPro.Click
+            StrT.Datos.FormasPago.Seleccionar(TFormaPagoPro)
+        End Sub
+
+        Private Sub BTipoFacturacion_Click(sender As Object, e As EventArgs) Handles BTipoFacturacion.Click
+            StrT.Datos.TiposFacturacion.Seleccionar(TTipoFacturacion, False)
+        End Sub
+
+        Private Sub BRuta_Click(sender As Object, e As EventArgs) Handles BRuta.Click
+            _ST.Core.Empresa.Rutas.WinPantallaSeleccionar(TRuta, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+        End Sub
+
+        Private Sub BAgencia_Click(sender As Object, e As EventArgs) Handles BAgencia.Click
+            StrT.Datos.Terceros.SeleccionarAgencia(TAgencia, False)
+        End Sub
+
+        Private Sub BAlbCFichaCalidad_Click(sender As Object, e As EventArgs) Handles BAlbCFichaCalidad.Click
+            StrT.Datos.FichasCalidad.Seleccionar(TAlbCFichaCalidad)
+        End Sub
+
+        ' The country of both addresses, as FTercerosCentro picks it.
+        Private Sub BPais_Click(sender As Object, e As EventArgs) Handles BPais.Click, BDir2CodPais.Click
+            Dim t As TextBox = If(sender Is BPais, TPais, TDir2CodPais)
+            Dim Cod As String = _ST.Core.Empresa.Paises.Seleccionar("", False, True)
+            If Cod <> "" Then t.Text = Cod
+        End Sub
+
+        Private Sub BFmt_Click(sender As Object, e As EventArgs) Handles BFmtAlbV.Click, BFmtAlbVII.Click, BFmtFraV.Click, BFmtTarifa.Click
+            Dim t As Control = Controls.Find("T" & CType(sender, Control).Name.Substring(1), True).FirstOrDefault
+            Dim Cod As String = New DrameZa.ControlImpresion(_ST.Core.dbE).SeleccionaCodigoInforme()
+            If t IsNot Nothing AndAlso Cod <> "" Then t.Text = Cod
+        End Sub
+
+        ' The e-mail buttons open a new message to the address beside them, the www one opens the page (as XF_Tercero does).
+        Private Sub BEMail_Click(sender As Object, e As EventArgs) Handles BEMail_25.Click, BEMail_19.Click, BEMail_18.Click
+            Dim t As Control = Controls.Find("TDato_" & CType(sender, Control).Name.Split("_"c)(1), True).FirstOrDefault
+            If t IsNot Nothing AndAlso t.Text <> "" Then _ST.Core.Utilidades.W_PantallaNuevoEMail(t.Text)
+        End Sub
+
+        Private Sub BWWW_Click(sender As Object, e As EventArgs) Handles BWWW.Click
+            If TDato_24.Text <> "" Then SW.Sistema.EjecutarArchivo(TDato_24.Text, "", "", ProcessWindowStyle.Normal, "open", 0)
+        End Sub
+
+        Private Sub BDomPago_Click(sender As Object, e As EventArgs) Handles BDomPago.Click
+            StrT.Datos.Terceros.MostrarDomiciliosPago(_CodTercero)
+        End Sub
+
+        Private Sub BLiqMatanza_Click(sender As Object, e As EventArgs) Handles BLiqMatanza.Click
+            StrT.Datos.Terceros.MostrarDatosMatanza(_CodTercero)
+        End Sub
+
+        ' The first commit's NIF / CIF check (FNif), on the tax number typed; its corrected code when accepted.
+        Private Sub BComprobarCif_Click(sender As Object, e As EventArgs) Handles BComprobarCif.Click
+            Dim F As New FNif
+            F.z_Codigo = TNif.Text
+            If F.ShowDialog() = DialogResult.OK AndAlso F.z_Codigo <> "" Then TNif.Text = F.z_Codigo
+        End Sub
+
+        ' The centres tab: the list of the third party's centres and the buttons that create, open and delete them.
+        Private Sub BCentroLista_Click(sender As Object, e As EventArgs) Handles BCentroLista.Click
+            StrT.Datos.Terceros.Centros.LV_RellenaLista(LVC, _CodTercero, "C.COD_TIPO,C.COD_CENTRO,C.NOMBRE", True)
+        End Sub
+
+        Private Sub BCentroNuevo_Click(sender As Object, e As EventArgs) Handles BCentroNuevo.Click
+            Dim Cod As String = _CodTercero
+            If StrT.Datos.Terceros.Centros.PantallaNuevo(Cod, "", "") Then BCentroLista.PerformClick()
+        End Sub
+
+        Private Sub BCentroEditar_Click(sender As Object, e As EventArgs) Handles BCentroEditar.Click
+            If LVC.SelectedItems.Count = 0 Then Exit Sub
+            If StrT.Datos.Terceros.Centros.PantallaEditar(_CodTercero, LVC.SelectedItems(0).Text, LVC.SelectedItems(0).SubItems(1).Text) Then BCentroLista.PerformClick()
+        End Sub
+
+        Private Sub BCentroBorrar_Click(sender As Object, e As EventArgs) Handles BCentroBorrar.Click
+            If LVC.SelectedItems.Count = 0 Then Exit Sub
+            StrT.Datos.Terceros.Centros.Borrar(_CodTercero, LVC.SelectedItems(0).Text, LVC.SelectedItems(0).SubItems(1).Text)
+            BCentroLista.PerformClick()
+        End Sub
+
+        ' The "..." of the notes pick one of the defined observations (TB_OBSERVACIONES) into the note.
+        Private Sub BObs_Click(sender As Object, e As EventArgs) Handles BObsAlbV.Click, BObsFraV1.Click, BObsFraV2.Click
+            StrT.Datos.Observaciones.Seleccionar(Controls.Find("T" & CType(sender, Control).Name.Substring(1), True).FirstOrDefault, "")
+        End Sub
+
     End Class
 
 End Namespace

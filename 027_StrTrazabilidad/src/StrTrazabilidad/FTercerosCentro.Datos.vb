@@ -73,7 +73,7 @@ Namespace StrTrazabilidad
         End Sub
 
         Private Sub BPais_Click(sender As Object, e As EventArgs) Handles BPais.Click
-            Dim Cod As String = _ST.Core.Empresa.Paises.Seleccionar()
+            Dim Cod As String = _ST.Core.Empresa.Paises.Seleccionar("", False, True)
             If Cod <> "" Then TPais.Text = Cod
         End Sub
 
@@ -85,6 +85,50 @@ Namespace StrTrazabilidad
 
         Private Sub BTarifaLista_Click(sender As Object, e As EventArgs) Handles BTarifaLista.Click
             StrT.Datos.Tarifas.Seleccionar(TTarifaLista, False, "", "Seleccione tarifa", "")
+        End Sub
+
+        ' The same "..." as FTercero's: the type of a new centre, agents, tariffs, invoicing type, payment, route, e-mail and web.
+        Private Sub BTipoTercero_Click(sender As Object, e As EventArgs) Handles BTipoTercero.Click
+            If Not TTipoTercero.ReadOnly Then _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(TTipoTercero, False, "")
+        End Sub
+
+        Private Sub BAgente_Click(sender As Object, e As EventArgs) Handles BAgente.Click, BAgente2.Click, BAgente3.Click, BComInterno.Click
+            Dim t As TextBox = Controls.Find("T" & CType(sender, Control).Name.Substring(1), True).FirstOrDefault
+            If t IsNot Nothing Then _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(t, False)
+        End Sub
+
+        Private Sub BTarifa_Click(sender As Object, e As EventArgs) Handles BTarifa.Click
+            StrT.Datos.Tarifas.Seleccionar(TTarifa, False, "", "Seleccione tarifa", "V")
+        End Sub
+
+        Private Sub BTarifaPVP_Click(sender As Object, e As EventArgs) Handles BTarifaPVP.Click
+            StrT.Datos.Tarifas.Seleccionar(TTarifaPVP, False, "", "Seleccione tarifa", "")
+        End Sub
+
+        Private Sub BFormaPago_Click(sender As Object, e As EventArgs) Handles BFormaPago.Click
+            StrT.Datos.FormasPago.Seleccionar(TFormaPago)
+        End Sub
+
+        Private Sub BTipoFacturacion_Click(sender As Object, e As EventArgs) Handles BTipoFacturacion.Click
+            StrT.Datos.TiposFacturacion.Seleccionar(TTipoFacturacion, False)
+        End Sub
+
+        Private Sub BRuta_Click(sender As Object, e As EventArgs) Handles BRuta.Click
+            _ST.Core.Empresa.Rutas.WinPantallaSeleccionar(TRuta, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+        End Sub
+
+        Private Sub BEMail_Click(sender As Object, e As EventArgs) Handles BEMail_25.Click, BEMail_19.Click, BEMail_18.Click
+            Dim t As Control = Controls.Find("TDato_" & CType(sender, Control).Name.Split("_"c)(1), True).FirstOrDefault
+            If t IsNot Nothing AndAlso t.Text <> "" Then _ST.Core.Utilidades.W_PantallaNuevoEMail(t.Text)
+        End Sub
+
+        Private Sub BWWW_Click(sender As Object, e As EventArgs) Handles BWWW.Click
+            If TDato_24.Text <> "" Then SW.Sistema.EjecutarArchivo(TDato_24.Text, "", "", ProcessWindowStyle.Normal, "open", 0)
+        End Sub
+
+        ' The "..." of the notes pick one of the defined observations (TB_OBSERVACIONES) into the note.
+        Private Sub BObs_Click(sender As Object, e As EventArgs) Handles BObsFraV2.Click
+            StrT.Datos.Observaciones.Seleccionar(TObsFraV2, "")
         End Sub
 
     End Class

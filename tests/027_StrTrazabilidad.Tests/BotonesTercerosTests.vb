@@ -1,0 +1,91 @@
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' The buttons of the third party's card (FTercero) and of its centre's card (FTercerosCentro)
+''' that nothing handled: the "..." that pick a code into the box beside them (saved with
+''' Aceptar), the card's centres list and its buttons, and the windows the card opens for the third
+''' party (payment addresses, slaughter data, the NIF check, a new e-mail, the notes).
+''' </summary>
+Public Class BotonesTercerosTests
+
+    ' Third party H33A, a customer type, an agent, a sales tariff, a payment form, an invoicing
+    ' type, a route, an agency (of another third party), a quality sheet, a country and a report.
+    Private Shared Sub Datos(b As Base027)
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'H33%'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION,NIF,AGENCIA) VALUES ('H33A','Carnes H33A','A','B0000000','Transportes H33'),('H33B','Otro H33B','A','',NULL)")
+        b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='H33A'")
+        b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H3C','H33A','01','Norte'),('H3C','H33A','02','Sur')")
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3C'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H3C','Clientes H3','C')")
+        b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL='H3G'")
+        b.Sql("INSERT INTO PERSONAL (Cod_Pesonal,COD_PERSONAL,NOMBRE,CH_AGENTE) VALUES ('H3G','H3G','Agente H3',1)")
+        b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa='H3V'")
+        b.Sql("INSERT INTO TB_TARIFAS (Empresa,Tarifa,Descripcion,CH_ACTIVA,TIPO_TARIFA) VALUES ('" & b.ST.Core.Sistema.Empresa.Codigo & "','H3V','Venta H3',1,'V')")
+        b.Sql("DELETE FROM TB_FPAGO WHERE FORMA_PAGO='H3F'")
+        b.Sql("INSERT INTO TB_FPAGO (FORMA_PAGO,DESCRIPCION) VALUES ('H3F','Giro H3')")
+        b.Sql("DELETE FROM TB_TIPOS_FACT WHERE CODIGO='H3T'")
+        b.Sql("INSERT INTO TB_TIPOS_FACT (CODIGO,DESCRIPCION) VALUES ('H3T','Por albarán H3')")
+        b.Sql("DELETE FROM TB_RUTAS WHERE Cod_Ruta='H3R'")
+        b.Sql("INSERT INTO TB_RUTAS (Cod_Ruta,Descripcion) VALUES ('H3R','Ruta H3')")
+        b.Sql("DELETE FROM TB_CALIDAD WHERE CODIGO='H3Q'")
+        b.Sql("INSERT INTO TB_CALIDAD (CODIGO,DESCRIPCION) VALUES ('H3Q','Ficha H3')")
+        b.Sql("DELETE FROM Sistema..L_Paises WHERE Pais='H3'")
+        b.Sql("INSERT INTO Sistema..L_Paises (Pais,Nombre) VALUES ('H3','Pais H3')")
+        b.Sql("DELETE FROM ZI_Informes WHERE Informe='H3INF'")
+        b.Sql("INSERT INTO ZI_Informes (Informe,Nombre,Capitulo) VALUES ('H3INF','Albarán H3','AV')")
+        b.Sql("DELETE FROM TB_OBSERVACIONES WHERE DESCRIPCION='H3OBS'")
+        b.Sql("INSERT INTO TB_OBSERVACIONES (DOCUMENTO,DESCRIPCION,OBSERVACION) VALUES ('ALBV','H3OBS','Entregar antes de las 8')")
+    End Sub
+
+    ' The card of a third party as the program opens it (Datos.Terceros.PantallaEditar).
+    Private Shared Function Ficha(b As Base027, cod As String) As Form
+        Return b.Mostrar(New StrTrazabilidad.FTercero With {._CodTercero = cod})
+    End Function
+
+    ' A "..." clicked, its selection window (a list with a search box, or a master's grid)
+    ' answered with the row of a code.
+    Private Shared Sub Pulsar(b As Base027, f As Form, boton As String, codigo As String)
+        b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = codigo
+                                                Base027.Llamar(s, "Aceptar")
+                                                s.DialogResult = DialogResult.OK
+                                            End Sub
+        b.Dialogos.Acciones("FGridLista") = Sub(g)
+                                                Dim v = DirectCast(Base027.Ctl(g, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = codigo)
+                                                v.ClearSelection()
+                                                v.FocusedRowHandle = fila
+                                                v.SelectRow(fila)
+                                                Base027.Llamar(g, "PulsarAceptar")
+                                            End Sub
+        Base027.Clic(Base027.Ctl(f, boton))
+        Base027.Pausa()
+        b.Dialogos.Acciones.Remove("FSeleccion")
+        b.Dialogos.Acciones.Remove("FGridLista")
+    End Sub
+
+    Private Shared Function Texto(f As Form, nombre As String) As String
+        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
+    End Function
+
+    ' Each "..." of the card writes the code picked in its box, and Aceptar saves them all.
+    <Fact>
+    Public Sub Ficha_LosBotonesDeCodigoGrabanLoElegido()
+        Using b As New Base027
+            Datos(b)
+            Dim f = Ficha(b, "H33A")
+            For Each p In {"BTipoCliente|H3C|TTipoCliente", "BAgente|H3G|TAgente", "BAgente3|H3G|TAgente3", "BComInterno|H3G|TComInterno",
+                           "BTarifa|H3V|TTarifa", "BFormaPago|H3F|TFormaPago", "BFormaPagoPro|H3F|TFormaPagoPro", "BTipoFacturacion|H3T|TTipoFacturacion",
+                           "BRuta|H3R|TRuta", "BAgencia|Transportes H33|TAgencia", "BAlbCFichaCalidad|H3Q|TAlbCFichaCalidad", "BPais|H3|TPais",
+                           "BDir2CodPais|H3|TDir2CodPais", "BFmtAlbV|H3INF|TFmtAlbV", "BObsAlbV|H3OBS|TObsAlbV"}
+                Dim c = p.Split("|"c)
+                Pulsar(b, f, c(0), c(1))
+                Assert.True(Texto(f, c(2)) = If(c(0) = "BObsAlbV", "Entregar antes de las 8", c(1)), c(0) & ": " & Texto(f, c(2)) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Next
+            Base027.Clic(Base027.Ctl(f, "BAceptar"))
+            Assert.Equal("H3C|H3G|H3G|H3V|H3F|H3F|H3T|H3R|Transportes H33|H3Q|H3|H3|H3INF",
+                         b.Valor("SELECT COD_TIPO_DEFECTO || '|' || AGENTE || '|' || COMERCIAL_INT || '|' || TARIFA || '|' || FORMA_PAGO || '|' || FORMA_PAGO_PRO || '|' || COD_TIPFAC || '|' || RUTA || '|' || AGENCIA || '|' || ALBC_FICHA_CALIDAD || '|' || COD_PAIS || '|' || DIR2_COD_PAIS || '|' || FORM_ALBV FROM TB_TERCEROS WHERE COD_TERCERO='H33A'"))
+        End Using
+    End Sub
+
+End Class
