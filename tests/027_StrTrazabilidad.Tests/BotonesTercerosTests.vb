@@ -88,4 +88,117 @@ Public Class BotonesTercerosTests
         End Using
     End Sub
 
+    ' The centres tab: Lista fills it with the third party's centres, Nuevo creates one through the
+    ' centre's card, Editar opens the selected one and Borrar deletes it (asked first).
+    <Fact>
+    Public Sub Ficha_CentrosListaNuevoEditarYBorrar()
+        Using b As New Base027
+            Datos(b)
+            Dim f = Ficha(b, "H33A")
+            DirectCast(Base027.Ctl(f, "SSTab1"), TabControl).SelectedTab = DirectCast(Base027.Ctl(f, "TabCentros"), TabPage)
+            Dim lv = DirectCast(Base027.Ctl(f, "LVC"), ListView)
+            Dim centros = Function() String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "/" & i.SubItems(1).Text & "/" & i.SubItems(2).Text))
+            Base027.Clic(Base027.Ctl(f, "BCentroLista"))
+            Assert.Equal("H3C/01/Norte,H3C/02/Sur", centros())
+            b.Dialogos.Acciones("FTercerosCentro") = Sub(d)
+                                                         Dim c = DirectCast(d, StrTrazabilidad.FTercerosCentro)
+                                                         c.TTipoTercero.Text = "H3C"
+                                                         c.TCodCentro.Text = "03"
+                                                         c.TNombre.Text = "Este"
+                                                         Base027.Clic(c.BAceptar)
+                                                     End Sub
+            Base027.Clic(Base027.Ctl(f, "BCentroNuevo"))
+            Assert.True("H3C/01/Norte,H3C/02/Sur,H3C/03/Este" = centros(), centros() & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            lv.Items(2).Selected = True
+            b.Dialogos.Acciones("FTercerosCentro") = Sub(d)
+                                                         Dim c = DirectCast(d, StrTrazabilidad.FTercerosCentro)
+                                                         c.TNombre.Text = c.TNombre.Text & " 2"
+                                                         Base027.Clic(c.BAceptar)
+                                                     End Sub
+            Base027.Clic(Base027.Ctl(f, "BCentroEditar"))
+            Assert.Equal("H3C/01/Norte,H3C/02/Sur,H3C/03/Este 2", centros())
+            lv.Items(0).Selected = True
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(f, "BCentroBorrar"))
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("¿Desea borrar el centro?"))
+            Assert.Equal("H3C/02/Sur,H3C/03/Este 2", centros())
+            Assert.Equal("02,03", b.Valor("SELECT GROUP_CONCAT(COD_CENTRO) FROM (SELECT COD_CENTRO FROM TB_CENTROS WHERE COD_TERCERO='H33A' ORDER BY COD_CENTRO)"))
+        End Using
+    End Sub
+
+    ' The windows the card opens for its third party: the payment addresses, the slaughter data,
+    ' the NIF check (its corrected code taken back), a new e-mail to the address beside the button
+    ' (through the ComandoNuevoEmail setting) and the links menu.
+    <Fact>
+    Public Sub Ficha_VentanasDelTercero()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("DELETE FROM TB_DOMIC_PAGO WHERE COD_TERCERO='H33A'")
+            b.Sql("INSERT INTO TB_DOMIC_PAGO (ID,COD_TERCERO,COD_CENTRO) VALUES (1,'H33A','01')")
+            Dim marca = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "h33mail_")
+            For Each v In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "h33mail_*") : IO.File.Delete(v) : Next
+            b.Sql("DELETE FROM TB_CONFIG WHERE PARAMETRO='ComandoNuevoEmail'")
+            b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('ComandoNuevoEmail','touch " & marca & "','*','*','*')")
+            b.ST.Core.IniciarParametros = True
+            Try
+                Dim f = Ficha(b, "H33A")
+                Dim visto As String = ""
+                b.Dialogos.Acciones("FGrDatos") = Sub(d)
+                                                      visto = d.Text & ": " & String.Join(",", DirectCast(Base027.Ctl(d, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+                                                      d.Close()
+                                                  End Sub
+                Base027.Clic(Base027.Ctl(f, "BDomPago"))
+                Assert.Equal("Domicilios de pago: H33A", visto)
+                b.Dialogos.Acciones("FTercerosMatanza") = Sub(d)
+                                                              visto = d.Text
+                                                              d.Close()
+                                                          End Sub
+                Base027.Clic(Base027.Ctl(f, "BLiqMatanza"))
+                Assert.Equal("Datos de matanza de H33A", visto)
+                b.Dialogos.Acciones("FNif") = Sub(d)
+                                                  visto = DirectCast(Base027.Ctl(d, "LCif"), Control).Text
+                                                  Base027.Llamar(d, "PulsarAceptar")
+                                              End Sub
+                Base027.Clic(Base027.Ctl(f, "BComprobarCif"))
+                Assert.Matches("^B0000000.$", visto)
+                Assert.Equal(visto, Texto(f, "TNif"))
+                DirectCast(Base027.Ctl(f, "TDato_25"), Control).Text = "ventas@h33.es"
+                Base027.Clic(Base027.Ctl(f, "BEMail_25"))
+                Base027.Pausa(1000)
+                Assert.True(IO.File.Exists(marca & "ventas@h33.es"), String.Join(" / ", b.Dialogos.Vistos))
+                Dim vinculos = DirectCast(Base027.Ctl(f, "BVinculos"), Button)
+                Assert.True(vinculos.Enabled)
+                Base027.Clic(vinculos)
+                Assert.True(vinculos.ContextMenuStrip.Visible)
+                vinculos.ContextMenuStrip.Close()
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE PARAMETRO='ComandoNuevoEmail'")
+                b.ST.Core.IniciarParametros = True
+            End Try
+        End Using
+    End Sub
+
+    ' The centre's card: the type of a new centre picked, and the same "..." as the third party's
+    ' card saved in the centre.
+    <Fact>
+    Public Sub Centro_LosBotonesDeCodigoGrabanLoElegido()
+        Using b As New Base027
+            Datos(b)
+            Dim n = b.Mostrar(New StrTrazabilidad.FTercerosCentro With {._CodTercero = "H33A", ._TipoTercero = ""})
+            Pulsar(b, n, "BTipoTercero", "H3C")
+            Assert.Equal("H3C", n.TTipoTercero.Text)
+            n.Close()
+            Dim f = b.Mostrar(New StrTrazabilidad.FTercerosCentro With {._CodTercero = "H33A", ._TipoTercero = "H3C", ._CodCentro = "01"})
+            For Each p In {"BAgente2|H3G|TAgente2", "BTarifa|H3V|TTarifa", "BTarifaPVP|H3V|TTarifaPVP", "BFormaPago|H3F|TFormaPago",
+                           "BTipoFacturacion|H3T|TTipoFacturacion", "BRuta|H3R|TRuta", "BPais|H3|TPais", "BObsFraV2|H3OBS|TObsFraV2"}
+                Dim c = p.Split("|"c)
+                Pulsar(b, f, c(0), c(1))
+                Assert.True(Texto(f, c(2)) = If(c(0) = "BObsFraV2", "Entregar antes de las 8", c(1)), c(0) & ": " & Texto(f, c(2)) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Next
+            Base027.Clic(f.BAceptar)
+            Assert.Equal("H3G|H3V|H3V|H3F|H3T|H3R|H3|Entregar antes de las 8",
+                         b.Valor("SELECT AGENTE2 || '|' || TARIFA || '|' || TarifaPVP || '|' || FORMA_PAGO || '|' || COD_TIPFAC || '|' || RUTA || '|' || COD_PAIS || '|' || OBS_FRA2 FROM TB_CENTROS WHERE COD_TERCERO='H33A' AND COD_CENTRO='01'"))
+        End Using
+    End Sub
+
 End Class

@@ -116,18 +116,18 @@ Namespace StrTrazabilidad
 
         Private Sub BCentroNuevo_Click(sender As Object, e As EventArgs) Handles BCentroNuevo.Click
             Dim Cod As String = _CodTercero
-            If StrT.Datos.Terceros.Centros.PantallaNuevo(Cod, "", "") Then BCentroLista.PerformClick()
+            If StrT.Datos.Terceros.Centros.PantallaNuevo(Cod, "", "") Then BCentroLista_Click(sender, e)
         End Sub
 
         Private Sub BCentroEditar_Click(sender As Object, e As EventArgs) Handles BCentroEditar.Click
             If LVC.SelectedItems.Count = 0 Then Exit Sub
-            If StrT.Datos.Terceros.Centros.PantallaEditar(_CodTercero, LVC.SelectedItems(0).Text, LVC.SelectedItems(0).SubItems(1).Text) Then BCentroLista.PerformClick()
+            If StrT.Datos.Terceros.Centros.PantallaEditar(_CodTercero, LVC.SelectedItems(0).Text, LVC.SelectedItems(0).SubItems(1).Text) Then BCentroLista_Click(sender, e)
         End Sub
 
         Private Sub BCentroBorrar_Click(sender As Object, e As EventArgs) Handles BCentroBorrar.Click
             If LVC.SelectedItems.Count = 0 Then Exit Sub
             StrT.Datos.Terceros.Centros.Borrar(_CodTercero, LVC.SelectedItems(0).Text, LVC.SelectedItems(0).SubItems(1).Text)
-            BCentroLista.PerformClick()
+            BCentroLista_Click(sender, e)
         End Sub
 
         ' The "..." of the notes pick one of the defined observations (TB_OBSERVACIONES) into the note.
