@@ -89,7 +89,7 @@ Public Class BotonesTercerosTests
     End Sub
 
     ' The centres tab: Lista fills it with the third party's centres, Nuevo creates one through the
-    ' centre's card, Editar opens the selected one and Borrar deletes it (asked first).
+    ' centre's card, Editar opens the selected one, Borrar deletes it (asked first), Copiar copies it.
     <Fact>
     Public Sub Ficha_CentrosListaNuevoEditarYBorrar()
         Using b As New Base027
@@ -123,6 +123,9 @@ Public Class BotonesTercerosTests
             Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("¿Desea borrar el centro?"))
             Assert.Equal("H3C/02/Sur,H3C/03/Este 2", centros())
             Assert.Equal("02,03", b.Valor("SELECT GROUP_CONCAT(COD_CENTRO) FROM (SELECT COD_CENTRO FROM TB_CENTROS WHERE COD_TERCERO='H33A' ORDER BY COD_CENTRO)"))
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(f, "BCopiar"))
+            Assert.Contains("Este 2", Clipboard.GetText())
         End Using
     End Sub
 
@@ -198,6 +201,47 @@ Public Class BotonesTercerosTests
             Base027.Clic(f.BAceptar)
             Assert.Equal("H3G|H3V|H3V|H3F|H3T|H3R|H3|Entregar antes de las 8",
                          b.Valor("SELECT AGENTE2 || '|' || TARIFA || '|' || TarifaPVP || '|' || FORMA_PAGO || '|' || COD_TIPFAC || '|' || RUTA || '|' || COD_PAIS || '|' || OBS_FRA2 FROM TB_CENTROS WHERE COD_TERCERO='H33A' AND COD_CENTRO='01'"))
+        End Using
+    End Sub
+
+    ' The articles tab: Lista shows the third party's descriptions of its articles, Borrar deletes
+    ' the selected one (asked first), Editar and Nuevo open its master's record, Copiar copies the list.
+    <Fact>
+    Public Sub Ficha_ArticulosListaBorrarYCopiar()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("DELETE FROM TB_DESCRIP_ARTICULOS WHERE COD_TERCERO='H33A'")
+            b.Sql("INSERT INTO TB_DESCRIP_ARTICULOS (COD_TERCERO,COD_ARTICULO,COD_ART_TERCERO,NOMBRE) VALUES ('H33A','H3A1','C-1','Lomo H3'),('H33A','H3A2','C-2','Paleta H3')")
+            Dim f = Ficha(b, "H33A")
+            DirectCast(Base027.Ctl(f, "SSTab1"), TabControl).SelectedTab = DirectCast(Base027.Ctl(f, "TabArticulos"), TabPage)
+            Dim lv = DirectCast(Base027.Ctl(f, "LVArticulos"), ListView)
+            Dim articulos = Function() String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "/" & i.SubItems(1).Text & "/" & i.SubItems(2).Text))
+            Base027.Clic(Base027.Ctl(f, "BArticulosLista"))
+            Assert.Equal("H3A1/C-1/Lomo H3,H3A2/C-2/Paleta H3", articulos())
+            lv.Items(0).Selected = True
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(f, "BArticulosBorrar"))
+            Assert.True("H3A2/C-2/Paleta H3" = articulos(), articulos() & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("H3A2", b.Valor("SELECT GROUP_CONCAT(COD_ARTICULO) FROM TB_DESCRIP_ARTICULOS WHERE COD_TERCERO='H33A'"))
+            ' Editar opens the master's record of the selected article, Nuevo a new one.
+            Dim ed As String = ""
+            b.Dialogos.Acciones("FEdicion") = Sub(d)
+                                                  ed = d.Text & " | " & String.Join(" ", CerradorDialogos.Todos(d).OfType(Of TextBox).Select(Function(t) t.Text).Where(Function(t) t <> ""))
+                                                  d.Close()
+                                              End Sub
+            lv.Items(0).Selected = True
+            Base027.Clic(Base027.Ctl(f, "BArticulosEditar"))
+            Assert.True(ed.EndsWith("COD_TERCERO='H33A' AND COD_ARTICULO='H3A2' | H33A H3A2 Paleta H3 C-2"), ed)
+            Dim nuevo As Boolean = False
+            b.Dialogos.Acciones("FEdicion") = Sub(d)
+                                                  nuevo = DirectCast(d, NorsaNia.FEdicion).EsNuevo
+                                                  d.Close()
+                                              End Sub
+            Base027.Clic(Base027.Ctl(f, "BArticulosNuevo"))
+            Assert.True(nuevo)
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(f, "BArticulosCopiar"))
+            Assert.Contains("Paleta H3", Clipboard.GetText())
         End Using
     End Sub
 

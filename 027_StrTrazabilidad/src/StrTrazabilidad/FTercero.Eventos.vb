@@ -135,6 +135,30 @@ Namespace StrTrazabilidad
             StrT.Datos.Observaciones.Seleccionar(Controls.Find("T" & CType(sender, Control).Name.Substring(1), True).FirstOrDefault, "")
         End Sub
 
+        ' The articles tab: the third party's own descriptions of the articles (its master, ArticulosTercero, keyed by third party and article) and the buttons that create, open and delete them.
+        Private Sub BArticulosLista_Click(sender As Object, e As EventArgs) Handles BArticulosLista.Click
+            SW.Form.Control.LV.RellenaLV(LVArticulos, _ST.Core.Empresa.ArticulosTercero.DataTable("COD_ARTICULO,COD_ART_TERCERO,NOMBRE", "COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(_CodTercero & ""), "COD_ARTICULO"))
+        End Sub
+
+        Private Sub BArticulosNuevo_Click(sender As Object, e As EventArgs) Handles BArticulosNuevo.Click
+            If _ST.Core.Empresa.ArticulosTercero.WinPantallaNuevo() = DialogResult.OK Then BArticulosLista_Click(sender, e)
+        End Sub
+
+        Private Sub BArticulosEditar_Click(sender As Object, e As EventArgs) Handles BArticulosEditar.Click
+            If LVArticulos.SelectedItems.Count = 0 Then Exit Sub
+            If _ST.Core.Empresa.ArticulosTercero.WinPantallaEditar(_CodTercero & "," & LVArticulos.SelectedItems(0).Text) = DialogResult.OK Then BArticulosLista_Click(sender, e)
+        End Sub
+
+        Private Sub BArticulosBorrar_Click(sender As Object, e As EventArgs) Handles BArticulosBorrar.Click
+            If LVArticulos.SelectedItems.Count = 0 Then Exit Sub
+            If _ST.Core.Empresa.ArticulosTercero.BorrarWin(_CodTercero & "," & LVArticulos.SelectedItems(0).Text) Then BArticulosLista_Click(sender, e)
+        End Sub
+
+        ' Copiar of both lists copies them (as the article list's Copiar does).
+        Private Sub BCopiar_Click(sender As Object, e As EventArgs) Handles BCopiar.Click, BArticulosCopiar.Click
+            SW.Form.Control.LV.Copiar(If(sender Is BCopiar, LVC, LVArticulos))
+        End Sub
+
     End Class
 
 End Namespace
