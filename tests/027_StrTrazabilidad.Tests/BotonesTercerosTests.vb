@@ -31,8 +31,10 @@ Public Class BotonesTercerosTests
         b.Sql("INSERT INTO TB_CALIDAD (CODIGO,DESCRIPCION) VALUES ('H3Q','Ficha H3')")
         b.Sql("DELETE FROM Sistema..L_Paises WHERE Pais='H3'")
         b.Sql("INSERT INTO Sistema..L_Paises (Pais,Nombre) VALUES ('H3','Pais H3')")
-        b.Sql("DELETE FROM ZI_Informes WHERE Informe='H3INF'")
-        b.Sql("INSERT INTO ZI_Informes (Informe,Nombre,Capitulo) VALUES ('H3INF','Albarán H3','AV')")
+        ' The report engine's tables, as its own structure check makes them.
+        Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+        b.Sql("DELETE FROM ZI_INFORMES WHERE INFORME='H3INF'")
+        b.Sql("INSERT INTO ZI_INFORMES (INFORME,NOMBRE,CAPITULO) VALUES ('H3INF','Albarán H3','AV')")
         b.Sql("DELETE FROM TB_OBSERVACIONES WHERE DESCRIPCION='H3OBS'")
         b.Sql("INSERT INTO TB_OBSERVACIONES (DOCUMENTO,DESCRIPCION,OBSERVACION) VALUES ('ALBV','H3OBS','Entregar antes de las 8')")
     End Sub
@@ -242,6 +244,56 @@ Public Class BotonesTercerosTests
             Clipboard.Clear()
             Base027.Clic(Base027.Ctl(f, "BArticulosCopiar"))
             Assert.Contains("Paleta H3", Clipboard.GetText())
+        End Using
+    End Sub
+
+    ' The jobs the default printer (CUPS-PDF) has completed.
+    Private Shared Function Trabajos() As Integer
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
+    ' The third parties' list, Selección › Imprimir › Tarifas: the tariff of each third party
+    ' selected printed once with the tariffs' report chosen (two third parties, two tariffs).
+    <Fact>
+    Public Sub Lista_ImprimirTarifasDeLaSeleccion()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("UPDATE TB_TERCEROS SET TARIFA='H3V' WHERE COD_TERCERO='H33A'")
+            b.Sql("UPDATE TB_TERCEROS SET TARIFA='H3W' WHERE COD_TERCERO='H33B'")
+            b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa='H3W'")
+            b.Sql("INSERT INTO TB_TARIFAS (Empresa,Tarifa,Descripcion,CH_ACTIVA,TIPO_TARIFA) VALUES ('" & b.ST.Core.Sistema.Empresa.Codigo & "','H3W','Venta H3 bis',1,'V')")
+            For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+                b.Sql("DELETE FROM " & t & " WHERE INFORME='H3TF'")
+            Next
+            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('H3TF', 'Tarifa', 'Tarifas', 1, 0, 0, 1, 1, 'DX')")
+            b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('H3TF', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'T.TARIFA,T.DESCRIPCION', 'TB_TARIFAS T', 'T.TARIFA', 1)")
+            b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('H3TF', 1, 1, 1, 'C', 'DESCRIPCION', 1, 0, 0, 0)")
+            Dim f = b.Mostrar(New StrTrazabilidad.FTercerosLista)
+            f.CoBloqueo.SelectedIndex = 2
+            f.TFiltro.Text = "H33"
+            Base027.Llamar(f, "RellenaLV")
+            Assert.Equal(2, f.GridView2.RowCount)
+            f.GridView2.SelectAll()
+            Dim elegidos As New List(Of String)
+            Dim elegir As Action(Of Form) = Nothing
+            elegir = Sub(s)
+                         elegidos.Add(DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text)
+                         DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "H3TF"
+                         b.Dialogos.Acciones("FSeleccionaInforme") = elegir
+                         CType(s.AcceptButton, Button).PerformClick()
+                     End Sub
+            b.Dialogos.Acciones("FSeleccionaInforme") = elegir
+            Dim antes = Trabajos()
+            Base027.Clic(f.TarifasToolStripMenuItem)
+            Dim fin = Now.AddSeconds(30)
+            Do While Trabajos() < antes + 2 AndAlso Now < fin
+                Base027.Pausa(500)
+            Loop
+            Assert.Equal("TF,TF", String.Join(",", elegidos))
+            Assert.True(antes + 2 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

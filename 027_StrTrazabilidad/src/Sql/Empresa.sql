@@ -5867,12 +5867,6 @@ CREATE TABLE ZE_EXPORT_SECC (
     PRIMARY KEY (CODIGO, SECCION)
 );
 
-CREATE TABLE ZI_Informes (
-    Informe varchar(50),
-    Nombre varchar(100),
-    Capitulo varchar(50)
-);
-
 CREATE TABLE ZX_Campos (
     Plantilla varchar(50) NOT NULL,
     Campo varchar(50) NOT NULL,

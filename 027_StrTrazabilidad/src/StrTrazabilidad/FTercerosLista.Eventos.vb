@@ -214,6 +214,16 @@ Namespace StrTrazabilidad
             FLog.Show()
         End Sub
 
+        ' Selección › Imprimir › Tarifas: the sales tariff of each third party selected, printed with the report
+        ' chosen among the tariffs' ones (as FTarifas prints a tariff).
+        Private Sub TarifasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TarifasToolStripMenuItem.Click
+            Dim Lista As DataTable = _StrGridTerceros.Seleccion()
+            If Lista Is Nothing OrElse Lista.Rows.Count = 0 Then MsgBox("Seleccione los terceros") : Exit Sub
+            For Each Tarifa As String In Lista.Rows.Cast(Of DataRow).Select(Function(R) _ST.Core.Empresa.Tarifas.DimeTarifa(False, "", R.Item(0).ToString)).Where(Function(T) T <> "").Distinct
+                _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme("TF", "T.EMPRESA=" & _Sesion.Db.SQL.PonComillas(_ST.Core.Sistema.Empresa.Codigo) & " AND T.TARIFA=" & _Sesion.Db.SQL.PonComillas(Tarifa))
+            Next
+        End Sub
+
     End Class
 
 End Namespace
