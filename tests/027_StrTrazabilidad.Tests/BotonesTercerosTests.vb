@@ -297,4 +297,43 @@ Public Class BotonesTercerosTests
         End Using
     End Sub
 
+    ' The centre's contacts tab: Lista shows the centre's contacts, Nuevo and Editar go through the
+    ' contact's window, Borrar deletes the selected one (asked first) and Copiar copies the list.
+    <Fact>
+    Public Sub Centro_ContactosListaNuevoEditarBorrarYCopiar()
+        Using b As New Base027
+            Datos(b)
+            ' The table names the program's start reads (ModInicio.LeerTablas): the contacts' one.
+            GetType(StrTrazabilidad.FTercerosCentro).Assembly.GetType("LorvaRa.ModInicio").GetMethod("LeerTablas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+            b.Sql("DELETE FROM TB_TERC_CONTACTOS WHERE TERCERO='H33A'")
+            b.Sql("INSERT INTO TB_TERC_CONTACTOS (TERCERO,CENTRO,TIPO_TER,CODIGO,NOMBRE) VALUES ('H33A','01','H3C','K1','Ana'),('H33A','02','H3C','K9','Otro centro')")
+            Dim f = b.Mostrar(New StrTrazabilidad.FTercerosCentro With {._CodTercero = "H33A", ._TipoTercero = "H3C", ._CodCentro = "01"})
+            f.SSTab1.SelectedTab = f.TabContactos
+            Dim contactos = Function() String.Join(",", f.LVContactos.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "/" & i.SubItems(1).Text))
+            Base027.Clic(f.BCentroLista)
+            Assert.Equal("K1/Ana", contactos())
+            b.Dialogos.Acciones("FContacto") = Sub(d)
+                                                   Dim t = CerradorDialogos.Todos(d).OfType(Of TextBox).ToList
+                                                   t(1).Text = "01" : t(2).Text = "H3C" : t(3).Text = "K2" : t(4).Text = "Luis"
+                                                   CType(d.AcceptButton, Button).PerformClick()
+                                               End Sub
+            Base027.Clic(f.BCentroNuevo)
+            Assert.True("K1/Ana,K2/Luis" = contactos(), contactos() & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            f.LVContactos.Items(1).Selected = True
+            b.Dialogos.Acciones("FContacto") = Sub(d)
+                                                   CerradorDialogos.Todos(d).OfType(Of TextBox).Last.Text = "Luis B"
+                                                   CType(d.AcceptButton, Button).PerformClick()
+                                               End Sub
+            Base027.Clic(f.BCentroEditar)
+            Assert.Equal("K1/Ana,K2/Luis B", contactos())
+            f.LVContactos.Items(0).Selected = True
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(f.BCentroBorrar)
+            Assert.Equal("K2/Luis B", contactos())
+            Clipboard.Clear()
+            Base027.Clic(f.BCopiar)
+            Assert.Contains("Luis B", Clipboard.GetText())
+        End Using
+    End Sub
+
 End Class

@@ -131,6 +131,32 @@ Namespace StrTrazabilidad
             StrT.Datos.Observaciones.Seleccionar(TObsFraV2, "")
         End Sub
 
+        ' The contacts tab: the centre's contacts (Lista), and the first commit's new, edit and delete of a contact; Copiar copies the list.
+        Private Sub BContactosLista_Click(sender As Object, e As EventArgs) Handles BCentroLista.Click
+            SW.Form.Control.LV.RellenaLV(LVContactos, ConsultaDT(_Sesion.Db, "SELECT CODIGO,NOMBRE FROM " & TablaContactos & " WHERE TERCERO=@p0 AND CENTRO=@p1 AND TIPO_TER=@p2 ORDER BY CODIGO", _CodTercero & "", _CodCentro & "", _TipoTercero & ""))
+        End Sub
+
+        Private Sub BContactosNuevo_Click(sender As Object, e As EventArgs) Handles BCentroNuevo.Click
+            StrT.Datos.Terceros.Contactos.Nuevo(_CodTercero & "")
+            BContactosLista_Click(sender, e)
+        End Sub
+
+        Private Sub BContactosEditar_Click(sender As Object, e As EventArgs) Handles BCentroEditar.Click
+            If LVContactos.SelectedItems.Count = 0 Then Exit Sub
+            StrT.Datos.Terceros.Contactos.Editar(_CodTercero, _CodCentro, _TipoTercero, LVContactos.SelectedItems(0).Text)
+            BContactosLista_Click(sender, e)
+        End Sub
+
+        Private Sub BContactosBorrar_Click(sender As Object, e As EventArgs) Handles BCentroBorrar.Click
+            If LVContactos.SelectedItems.Count = 0 Then Exit Sub
+            StrT.Datos.Terceros.Contactos.Borrar(_CodTercero, _CodCentro, _TipoTercero, LVContactos.SelectedItems(0).Text, True)
+            BContactosLista_Click(sender, e)
+        End Sub
+
+        Private Sub BCopiar_Click(sender As Object, e As EventArgs) Handles BCopiar.Click
+            SW.Form.Control.LV.Copiar(LVContactos)
+        End Sub
+
     End Class
 
 End Namespace
