@@ -15,12 +15,12 @@ Public Class BotonesTercerosTests
         b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION,NIF,AGENCIA) VALUES ('H33A','Carnes H33A','A','B0000000','Transportes H33'),('H33B','Otro H33B','A','',NULL)")
         b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='H33A'")
         b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H3C','H33A','01','Norte'),('H3C','H33A','02','Sur')")
-        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3C'")
-        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H3C','Clientes H3','C')")
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO IN ('H3C','H3P')")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H3C','Clientes H3','C'),('H3P','Proveedores H3','P')")
         b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL='H3G'")
         b.Sql("INSERT INTO PERSONAL (Cod_Pesonal,COD_PERSONAL,NOMBRE,CH_AGENTE) VALUES ('H3G','H3G','Agente H3',1)")
-        b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa='H3V'")
-        b.Sql("INSERT INTO TB_TARIFAS (Empresa,Tarifa,Descripcion,CH_ACTIVA,TIPO_TARIFA) VALUES ('" & b.ST.Core.Sistema.Empresa.Codigo & "','H3V','Venta H3',1,'V')")
+        b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa IN ('H3V','H3K')")
+        b.Sql("INSERT INTO TB_TARIFAS (Empresa,Tarifa,Descripcion,CH_ACTIVA,TIPO_TARIFA) VALUES ('" & b.ST.Core.Sistema.Empresa.Codigo & "','H3V','Venta H3',1,'V'),('" & b.ST.Core.Sistema.Empresa.Codigo & "','H3K','Compra H3',1,'C')")
         b.Sql("DELETE FROM TB_FPAGO WHERE FORMA_PAGO='H3F'")
         b.Sql("INSERT INTO TB_FPAGO (FORMA_PAGO,DESCRIPCION) VALUES ('H3F','Giro H3')")
         b.Sql("DELETE FROM TB_TIPOS_FACT WHERE CODIGO='H3T'")
@@ -79,10 +79,12 @@ Public Class BotonesTercerosTests
             For Each p In {"BTipoCliente|H3C|TTipoCliente", "BAgente|H3G|TAgente", "BAgente3|H3G|TAgente3", "BComInterno|H3G|TComInterno",
                            "BTarifa|H3V|TTarifa", "BFormaPago|H3F|TFormaPago", "BFormaPagoPro|H3F|TFormaPagoPro", "BTipoFacturacion|H3T|TTipoFacturacion",
                            "BRuta|H3R|TRuta", "BAgencia|Transportes H33|TAgencia", "BAlbCFichaCalidad|H3Q|TAlbCFichaCalidad", "BPais|H3|TPais",
-                           "BDir2CodPais|H3|TDir2CodPais", "BFmtAlbV|H3INF|TFmtAlbV", "BObsAlbV|H3OBS|TObsAlbV"}
+                           "BDir2CodPais|H3|TDir2CodPais", "BFmtAlbV|H3INF|TFmtAlbV", "BObsAlbV|H3OBS|TObsAlbV",
+                           "BTipoP|H3P|TTipoP", "BAgente2|H3G|TAgente2", "BTarifaPro|H3K|TTarifaPro", "BTarifaPVP|H3V|TTarifaPVP", "BFmtAlbVII|H3INF|TFmtAlbVII",
+                           "BFmtFraV|H3INF|TFmtFraV", "BFmtTarifa|H3INF|TFmtTarifa", "BObsFraV1|H3OBS|TObsFraV1", "BObsFraV2|H3OBS|TObsFraV2"}
                 Dim c = p.Split("|"c)
                 Pulsar(b, f, c(0), c(1))
-                Assert.True(Texto(f, c(2)) = If(c(0) = "BObsAlbV", "Entregar antes de las 8", c(1)), c(0) & ": " & Texto(f, c(2)) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.True(Texto(f, c(2)) = If(c(1) = "H3OBS", "Entregar antes de las 8", c(1)), c(0) & ": " & Texto(f, c(2)) & " / " & String.Join(" / ", b.Dialogos.Vistos))
             Next
             Base027.Clic(Base027.Ctl(f, "BAceptar"))
             Assert.Equal("H3C|H3G|H3G|H3V|H3F|H3F|H3T|H3R|Transportes H33|H3Q|H3|H3|H3INF",
@@ -131,60 +133,74 @@ Public Class BotonesTercerosTests
         End Using
     End Sub
 
+    ' The e-mail buttons (a new message to the address beside each, through the ComandoNuevoEmail
+    ' setting) and www (what the box names opened; here a local program stands in for the page).
+    Private Shared Sub CorreoYWeb(b As Base027, f As Form)
+        Dim marca = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "h33mail_")
+        For Each v In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "h33mail_*") : IO.File.Delete(v) : Next
+        b.Sql("DELETE FROM TB_CONFIG WHERE PARAMETRO='ComandoNuevoEmail'")
+        b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('ComandoNuevoEmail','touch " & marca & "','*','*','*')")
+        b.ST.Core.IniciarParametros = True
+        Try
+            For Each n In {"25", "19", "18"}
+                DirectCast(Base027.Ctl(f, If(n = "25", "TDato_", "tdato_") & n), Control).Text = "c" & n & "@h33.es"
+                Base027.Clic(Base027.Ctl(f, "BEMail_" & n))
+                Base027.Pausa(1000)
+                Assert.True(IO.File.Exists(marca & "c" & n & "@h33.es"), n & ": " & String.Join(" / ", b.Dialogos.Vistos))
+            Next
+            Dim web = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "h33web.sh")
+            IO.File.WriteAllText(web, "#!/bin/sh" & vbLf & "touch " & marca & "web" & vbLf)
+            Process.Start("chmod", "+x " & web).WaitForExit()
+            DirectCast(Base027.Ctl(f, "TDato_24"), Control).Text = web
+            Base027.Clic(Base027.Ctl(f, "BWWW"))
+            Base027.Pausa(1000)
+            Assert.True(IO.File.Exists(marca & "web"), String.Join(" / ", b.Dialogos.Vistos))
+        Finally
+            b.Sql("DELETE FROM TB_CONFIG WHERE PARAMETRO='ComandoNuevoEmail'")
+            b.ST.Core.IniciarParametros = True
+        End Try
+    End Sub
+
     ' The windows the card opens for its third party: the payment addresses, the slaughter data,
-    ' the NIF check (its corrected code taken back), a new e-mail to the address beside the button
-    ' (through the ComandoNuevoEmail setting) and the links menu.
+    ' the NIF check (its corrected code taken back), e-mail and www, and the links menu.
     <Fact>
     Public Sub Ficha_VentanasDelTercero()
         Using b As New Base027
             Datos(b)
             b.Sql("DELETE FROM TB_DOMIC_PAGO WHERE COD_TERCERO='H33A'")
             b.Sql("INSERT INTO TB_DOMIC_PAGO (ID,COD_TERCERO,COD_CENTRO) VALUES (1,'H33A','01')")
-            Dim marca = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "h33mail_")
-            For Each v In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "h33mail_*") : IO.File.Delete(v) : Next
-            b.Sql("DELETE FROM TB_CONFIG WHERE PARAMETRO='ComandoNuevoEmail'")
-            b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('ComandoNuevoEmail','touch " & marca & "','*','*','*')")
-            b.ST.Core.IniciarParametros = True
-            Try
-                Dim f = Ficha(b, "H33A")
-                Dim visto As String = ""
-                b.Dialogos.Acciones("FGrDatos") = Sub(d)
-                                                      visto = d.Text & ": " & String.Join(",", DirectCast(Base027.Ctl(d, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
-                                                      d.Close()
-                                                  End Sub
-                Base027.Clic(Base027.Ctl(f, "BDomPago"))
-                Assert.Equal("Domicilios de pago: H33A", visto)
-                b.Dialogos.Acciones("FTercerosMatanza") = Sub(d)
-                                                              visto = d.Text
-                                                              d.Close()
-                                                          End Sub
-                Base027.Clic(Base027.Ctl(f, "BLiqMatanza"))
-                Assert.Equal("Datos de matanza de H33A", visto)
-                b.Dialogos.Acciones("FNif") = Sub(d)
-                                                  visto = DirectCast(Base027.Ctl(d, "LCif"), Control).Text
-                                                  Base027.Llamar(d, "PulsarAceptar")
+            Dim f = Ficha(b, "H33A")
+            Dim visto As String = ""
+            b.Dialogos.Acciones("FGrDatos") = Sub(d)
+                                                  visto = d.Text & ": " & String.Join(",", DirectCast(Base027.Ctl(d, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+                                                  d.Close()
                                               End Sub
-                Base027.Clic(Base027.Ctl(f, "BComprobarCif"))
-                Assert.Matches("^B0000000.$", visto)
-                Assert.Equal(visto, Texto(f, "TNif"))
-                DirectCast(Base027.Ctl(f, "TDato_25"), Control).Text = "ventas@h33.es"
-                Base027.Clic(Base027.Ctl(f, "BEMail_25"))
-                Base027.Pausa(1000)
-                Assert.True(IO.File.Exists(marca & "ventas@h33.es"), String.Join(" / ", b.Dialogos.Vistos))
-                Dim vinculos = DirectCast(Base027.Ctl(f, "BVinculos"), Button)
-                Assert.True(vinculos.Enabled)
-                Base027.Clic(vinculos)
-                Assert.True(vinculos.ContextMenuStrip.Visible)
-                vinculos.ContextMenuStrip.Close()
-            Finally
-                b.Sql("DELETE FROM TB_CONFIG WHERE PARAMETRO='ComandoNuevoEmail'")
-                b.ST.Core.IniciarParametros = True
-            End Try
+            Base027.Clic(Base027.Ctl(f, "BDomPago"))
+            Assert.Equal("Domicilios de pago: H33A", visto)
+            b.Dialogos.Acciones("FTercerosMatanza") = Sub(d)
+                                                          visto = d.Text
+                                                          d.Close()
+                                                      End Sub
+            Base027.Clic(Base027.Ctl(f, "BLiqMatanza"))
+            Assert.Equal("Datos de matanza de H33A", visto)
+            b.Dialogos.Acciones("FNif") = Sub(d)
+                                              visto = DirectCast(Base027.Ctl(d, "LCif"), Control).Text
+                                              Base027.Llamar(d, "PulsarAceptar")
+                                          End Sub
+            Base027.Clic(Base027.Ctl(f, "BComprobarCif"))
+            Assert.Matches("^B0000000.$", visto)
+            Assert.Equal(visto, Texto(f, "TNif"))
+            CorreoYWeb(b, f)
+            Dim vinculos = DirectCast(Base027.Ctl(f, "BVinculos"), Button)
+            Assert.True(vinculos.Enabled)
+            Base027.Clic(vinculos)
+            Assert.True(vinculos.ContextMenuStrip.Visible)
+            vinculos.ContextMenuStrip.Close()
         End Using
     End Sub
 
-    ' The centre's card: the type of a new centre picked, and the same "..." as the third party's
-    ' card saved in the centre.
+    ' The centre's card: the type of a new centre picked, the same "..." as the third party's card
+    ' saved in the centre, and its e-mail and www buttons.
     <Fact>
     Public Sub Centro_LosBotonesDeCodigoGrabanLoElegido()
         Using b As New Base027
@@ -194,12 +210,13 @@ Public Class BotonesTercerosTests
             Assert.Equal("H3C", n.TTipoTercero.Text)
             n.Close()
             Dim f = b.Mostrar(New StrTrazabilidad.FTercerosCentro With {._CodTercero = "H33A", ._TipoTercero = "H3C", ._CodCentro = "01"})
-            For Each p In {"BAgente2|H3G|TAgente2", "BTarifa|H3V|TTarifa", "BTarifaPVP|H3V|TTarifaPVP", "BFormaPago|H3F|TFormaPago",
+            For Each p In {"BAgente|H3G|TAgente", "BAgente2|H3G|TAgente2", "BAgente3|H3G|TAgente3", "BComInterno|H3G|TComInterno", "BTarifa|H3V|TTarifa", "BTarifaPVP|H3V|TTarifaPVP", "BFormaPago|H3F|TFormaPago",
                            "BTipoFacturacion|H3T|TTipoFacturacion", "BRuta|H3R|TRuta", "BPais|H3|TPais", "BObsFraV2|H3OBS|TObsFraV2"}
                 Dim c = p.Split("|"c)
                 Pulsar(b, f, c(0), c(1))
                 Assert.True(Texto(f, c(2)) = If(c(0) = "BObsFraV2", "Entregar antes de las 8", c(1)), c(0) & ": " & Texto(f, c(2)) & " / " & String.Join(" / ", b.Dialogos.Vistos))
             Next
+            CorreoYWeb(b, f)
             Base027.Clic(f.BAceptar)
             Assert.Equal("H3G|H3V|H3V|H3F|H3T|H3R|H3|Entregar antes de las 8",
                          b.Valor("SELECT AGENTE2 || '|' || TARIFA || '|' || TarifaPVP || '|' || FORMA_PAGO || '|' || COD_TIPFAC || '|' || RUTA || '|' || COD_PAIS || '|' || OBS_FRA2 FROM TB_CENTROS WHERE COD_TERCERO='H33A' AND COD_CENTRO='01'"))
