@@ -6040,23 +6040,48 @@ CREATE TABLE T_Monedas (
 -- The operation types (VAT regimes) and VAT types of the documents (028: __TiposOperacion,
 -- __TiposIva and __CorrespondenciaIva on the company database).
 -- Offers to/from third parties (FDoc, through StrT.Doc): header, lines, tax summary; the columns
--- that StrT.Doc's GrabarCabecera and GrabarLinea write.
+-- that StrT.Doc's GrabarCabecera and GrabarLinea write, and those the offers list (FDocs) filters
+-- on, shows and stamps (Anular, Imprimir); DocOfeV* the same for offers to customers.
 CREATE TABLE DocOfeCCab (
     Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     EsCompra bit, Fecha datetime, TipoTercero varchar(2), CodTercero varchar(12), CodCentro varchar(8),
     NombreTercero varchar(50), NombreCentro varchar(50), Referencia varchar(30), Estado varchar(1),
     Moneda varchar(10), CambioEur float, UsuarioCreacion varchar(10), FechaCreacion datetime,
-    UsuarioModificacion varchar(10), FechaModificacion datetime
+    UsuarioModificacion varchar(10), FechaModificacion datetime,
+    Delegacion varchar(4), Ejercicio varchar(4), Serie varchar(4), Numero int, IdExpediente int, FechaConformacion datetime,
+    FechaExportacion datetime, UsuarioAnulacion varchar(10), FechaAnulacion datetime, MotivoAnulacion varchar(100), NumImpresiones int
 );
 
 CREATE TABLE DocOfeCLin (
     Id int NOT NULL, Linea int NOT NULL, Orden int, CodArticulo varchar(20), Concepto varchar(100),
     Unidades float, TipoUd varchar(10), Kg float, TipoPrecio int, Cantidad float, Ud varchar(10),
-    PrecioMon float, CodIva varchar(2), TipoIva float, TipoRe float,
+    PrecioMon float, CodIva varchar(2), TipoIva float, TipoRe float, Precio float, Importe float,
     PRIMARY KEY (Id, Linea)
 );
 
 CREATE TABLE DocOfeCRes (
+    Id int NOT NULL, Linea int NOT NULL, CodIva varchar(20), TipoIva float, TipoRe float,
+    PRIMARY KEY (Id, Linea)
+);
+
+CREATE TABLE DocOfeVCab (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    EsCompra bit, Fecha datetime, TipoTercero varchar(2), CodTercero varchar(12), CodCentro varchar(8),
+    NombreTercero varchar(50), NombreCentro varchar(50), Referencia varchar(30), Estado varchar(1),
+    Moneda varchar(10), CambioEur float, UsuarioCreacion varchar(10), FechaCreacion datetime,
+    UsuarioModificacion varchar(10), FechaModificacion datetime,
+    Delegacion varchar(4), Ejercicio varchar(4), Serie varchar(4), Numero int, IdExpediente int, FechaConformacion datetime,
+    FechaExportacion datetime, UsuarioAnulacion varchar(10), FechaAnulacion datetime, MotivoAnulacion varchar(100), NumImpresiones int
+);
+
+CREATE TABLE DocOfeVLin (
+    Id int NOT NULL, Linea int NOT NULL, Orden int, CodArticulo varchar(20), Concepto varchar(100),
+    Unidades float, TipoUd varchar(10), Kg float, TipoPrecio int, Cantidad float, Ud varchar(10),
+    PrecioMon float, CodIva varchar(2), TipoIva float, TipoRe float, Precio float, Importe float,
+    PRIMARY KEY (Id, Linea)
+);
+
+CREATE TABLE DocOfeVRes (
     Id int NOT NULL, Linea int NOT NULL, CodIva varchar(20), TipoIva float, TipoRe float,
     PRIMARY KEY (Id, Linea)
 );

@@ -72,7 +72,7 @@ Partial Public Class FDocs
     ''' regains focus. _FormActivado is set only if maximizing succeeds, and any exception here is
     ''' swallowed.
     ''' </summary>
-    Private Sub FDocs_Activated(sender As Object, e As EventArgs)
+    Private Sub FDocs_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
             Me.WindowState = FormWindowState.Maximized
             _FormActivado = True
@@ -102,6 +102,7 @@ Partial Public Class FDocs
             StrGrFecha.StrGr.Columns.Item(1).Width = 70
             StrGrFecha.StrGr.Columns.Item(2).Width = 70
 
+            StrGrFecha.StrGr.Rows.Add()
             StrGrFecha.StrGr.Rows.Add()
             StrGrFecha.StrGr.Rows.Add()
             StrGrFecha.StrGr.Rows.Add()

@@ -373,6 +373,23 @@ Partial Class FDocs
   End Sub
 
 
+  ' The lines or the tax summary of the offer, as -Cabecera shows its header.
+  Private Sub EdLineasMenuItem_Click(sender As Object, e As EventArgs) Handles EdLineasMenuItem.Click, EdResumenMenuItem.Click
+    Try
+      If _ST.Core.Sistema.EsAdministrador(False, "") = False Then Exit Sub
+
+      Dim z_Id As Integer = IdActual()
+      If z_Id = 0 Then Exit Sub
+
+      Dim z_Tabla As String = StrTrazabilidad.StrT.Doc.DimeTabla(z_TipoDoc, If(sender Is EdLineasMenuItem, "L", "R"))
+      Dim z_FGrDatos As New SW.FGrDatos
+      z_FGrDatos.MostrarLista(_Sesion.Db, "SELECT * FROM " & z_Tabla & " WHERE ID=" & z_Id.ToString & " ORDER BY Linea", If(sender Is EdLineasMenuItem, "Registros de líneas", "Registros de resumen"), True, False, False, False, False, Nothing)
+
+    Catch ex As Exception
+      SW.Util.MostrarError(ex, "")
+    End Try
+  End Sub
+
   Private Sub TSB_Imprimir_Click(sender As Object, e As EventArgs) Handles ImprimirMenuItem.Click, TSB_Imprimir.ButtonClick, ImprimirToolStripMenuItem.Click
     Me.Imprimir()
   End Sub
@@ -403,6 +420,20 @@ Partial Class FDocs
       SW.Util.MostrarError(ex, "")
     End Try
   End Function
+
+  ' Each selected offer printed as Imprimir prints the current one.
+  Private Sub SeleccionImprimirMenu_Click(sender As Object, e As EventArgs) Handles SeleccionImprimirMenu.Click
+    Try
+      Dim z_Config As DrameZa.ControlImpresion.ConfiguracionImpresion = Nothing
+      If _PSettings IsNot Nothing Then z_Config.Impresora = _PSettings.PrinterName
+      For i As Integer = 0 To Me.StrGr.StrGr.SelectedRows.Count - 1
+        Dim z_Id As Integer = Me.StrGr.ValorI(0, Me.StrGr.StrGr.SelectedRows(i).Index)
+        If z_Id <> 0 Then StrTrazabilidad.StrT.Doc.Imprimir(z_TipoDoc, z_Id, z_Config)
+      Next
+    Catch ex As Exception
+      SW.Util.MostrarError(ex, "")
+    End Try
+  End Sub
 
   Private Sub VistaPreviaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VistaPreviaMenuItem.Click
     Me.Imprimir(True)
