@@ -118,4 +118,36 @@ Public Class BotonesOfertasTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Seleccion_Recalcular_ImportesYResumen()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim ids = Ofertas(b, m)
+            Base027.Clic(Base027.Ctl(m, "ListaDeOfertasDeProveedorToolStripMenuItem"))
+            Dim l = Base027.Abierto("FDocs")
+            DirectCast(Base027.Ctl(l, "TReferencia"), Control).Text = "REF-H1"
+            Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+            Dim g = DirectCast(Base027.Ctl(l, "StrGr"), StrControles.StrGrid).StrGr
+            g.Rows(0).Selected = True
+            ' Selección › Recalcular: 100 kg at 4.50 give the line, its VAT summary and the header
+            ' a base of 450.
+            Base027.Clic(Base027.Ctl(l, "RecalcularToolStripMenuItem"))
+            Dim iva = b.Valor("SELECT TipoIva FROM DocOfeCLin WHERE Id=" & ids(0))
+            For Each t In {"DocOfeCLin", "DocOfeCRes", "DocOfeCCab"}
+                Assert.True(Val(b.Valor("SELECT ImpBaseMon FROM " & t & " WHERE Id=" & ids(0))) = 450, t & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Next
+            Assert.Equal(Math.Round(450 * Val(iva) / 100, 2), Val(b.Valor("SELECT ImpIvaMon FROM DocOfeCRes WHERE Id=" & ids(0))), 2)
+            ' Actual › Editar registros › -Resumen shows that summary row.
+            Dim visto As String = ""
+            b.Dialogos.Acciones("FGrDatos") = Sub(d)
+                                                  visto = d.Text & "|" & DirectCast(Base027.Ctl(d, "LV"), ListView).Items.Count
+                                                  d.Close()
+                                              End Sub
+            Base027.Clic(Base027.Ctl(l, "EdResumenMenuItem"))
+            Base027.Pausa(500)
+            Assert.Equal("Registros de resumen|1", visto)
+            l.Close()
+        End Using
+    End Sub
+
 End Class

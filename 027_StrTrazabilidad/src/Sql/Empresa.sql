@@ -6041,7 +6041,8 @@ CREATE TABLE T_Monedas (
 -- __TiposIva and __CorrespondenciaIva on the company database).
 -- Offers to/from third parties (FDoc, through StrT.Doc): header, lines, tax summary; the columns
 -- that StrT.Doc's GrabarCabecera and GrabarLinea write, and those the offers list (FDocs) filters
--- on, shows and stamps (Anular, Imprimir); DocOfeV* the same for offers to customers.
+-- on, shows and stamps (Anular, Imprimir) and the amounts Doc.Calcular works out (Recalcular);
+-- DocOfeV* the same for offers to customers.
 CREATE TABLE DocOfeCCab (
     Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     EsCompra bit, Fecha datetime, TipoTercero varchar(2), CodTercero varchar(12), CodCentro varchar(8),
@@ -6049,18 +6050,30 @@ CREATE TABLE DocOfeCCab (
     Moneda varchar(10), CambioEur float, UsuarioCreacion varchar(10), FechaCreacion datetime,
     UsuarioModificacion varchar(10), FechaModificacion datetime,
     Delegacion varchar(4), Ejercicio varchar(4), Serie varchar(4), Numero int, IdExpediente int, FechaConformacion datetime,
-    FechaExportacion datetime, UsuarioAnulacion varchar(10), FechaAnulacion datetime, MotivoAnulacion varchar(100), NumImpresiones int
+    FechaExportacion datetime, UsuarioAnulacion varchar(10), FechaAnulacion datetime, MotivoAnulacion varchar(100), NumImpresiones int,
+    PDto1 float, PDto2 float, PDto3 float, PRappel float, PProntoPago float, PDtoCab float,
+    ImpBrutoLinMon float, ImpBrutoLinEur float, ImpDescLinMon float, ImpDescLinEur float, ImpNetoLinMon float, ImpNetoLinEur float,
+    ImpDescCabMon float, ImpDescCabEur float, ImpBaseMon float, ImpBaseEur float, ImpIvaMon float, ImpIvaEur float, ImpReMon float, ImpReEur float,
+    ImpIrpfMon float, ImpIrpfEur float, ImpTotalMon float, ImpTotalEur float
 );
 
 CREATE TABLE DocOfeCLin (
     Id int NOT NULL, Linea int NOT NULL, Orden int, CodArticulo varchar(20), Concepto varchar(100),
     Unidades float, TipoUd varchar(10), Kg float, TipoPrecio int, Cantidad float, Ud varchar(10),
     PrecioMon float, CodIva varchar(2), TipoIva float, TipoRe float, Precio float, Importe float,
+    PrecioEur float, PDto1 float, PDto2 float, PDto3 float, PDto4 float, PDto5 float, PDtoLin float, PDtoCab float, TipoIrpf float,
+    ImpBrutoMon float, ImpDescLinMon float, ImpDescCabMon float, ImpNetoLinMon float, ImpDescMon float, ImpBaseMon float, PrecioNetoMon float,
+    ImpIvaMon float, ImpReMon float, ImpIrpfMon float, ImpTotalMon float, PrecioIIMon float, ImpBrutoEur float, ImpDescLinEur float,
+    ImpDescCabEur float, ImpNetoLinEur float, ImpDescEur float, ImpBaseEur float, PrecioNetoEur float, ImpIvaEur float, ImpReEur float,
+    ImpIrpfEur float, ImpTotalEur float, PrecioIIEur float,
     PRIMARY KEY (Id, Linea)
 );
 
 CREATE TABLE DocOfeCRes (
     Id int NOT NULL, Linea int NOT NULL, CodIva varchar(20), TipoIva float, TipoRe float,
+    TipoIrpf float, ImpBrutoLinMon float, ImpBrutoLinEur float, ImpDescLinMon float, ImpDescLinEur float, ImpNetoLinMon float, ImpNetoLinEur float,
+    ImpDescCabMon float, ImpDescCabEur float, ImpBaseMon float, ImpBaseEur float, ImpIvaMon float, ImpIvaEur float, ImpReMon float, ImpReEur float,
+    ImpIrpfMon float, ImpIrpfEur float, ImpTotalMon float, ImpTotalEur float,
     PRIMARY KEY (Id, Linea)
 );
 
@@ -6071,18 +6084,30 @@ CREATE TABLE DocOfeVCab (
     Moneda varchar(10), CambioEur float, UsuarioCreacion varchar(10), FechaCreacion datetime,
     UsuarioModificacion varchar(10), FechaModificacion datetime,
     Delegacion varchar(4), Ejercicio varchar(4), Serie varchar(4), Numero int, IdExpediente int, FechaConformacion datetime,
-    FechaExportacion datetime, UsuarioAnulacion varchar(10), FechaAnulacion datetime, MotivoAnulacion varchar(100), NumImpresiones int
+    FechaExportacion datetime, UsuarioAnulacion varchar(10), FechaAnulacion datetime, MotivoAnulacion varchar(100), NumImpresiones int,
+    PDto1 float, PDto2 float, PDto3 float, PRappel float, PProntoPago float, PDtoCab float,
+    ImpBrutoLinMon float, ImpBrutoLinEur float, ImpDescLinMon float, ImpDescLinEur float, ImpNetoLinMon float, ImpNetoLinEur float,
+    ImpDescCabMon float, ImpDescCabEur float, ImpBaseMon float, ImpBaseEur float, ImpIvaMon float, ImpIvaEur float, ImpReMon float, ImpReEur float,
+    ImpIrpfMon float, ImpIrpfEur float, ImpTotalMon float, ImpTotalEur float
 );
 
 CREATE TABLE DocOfeVLin (
     Id int NOT NULL, Linea int NOT NULL, Orden int, CodArticulo varchar(20), Concepto varchar(100),
     Unidades float, TipoUd varchar(10), Kg float, TipoPrecio int, Cantidad float, Ud varchar(10),
     PrecioMon float, CodIva varchar(2), TipoIva float, TipoRe float, Precio float, Importe float,
+    PrecioEur float, PDto1 float, PDto2 float, PDto3 float, PDto4 float, PDto5 float, PDtoLin float, PDtoCab float, TipoIrpf float,
+    ImpBrutoMon float, ImpDescLinMon float, ImpDescCabMon float, ImpNetoLinMon float, ImpDescMon float, ImpBaseMon float, PrecioNetoMon float,
+    ImpIvaMon float, ImpReMon float, ImpIrpfMon float, ImpTotalMon float, PrecioIIMon float, ImpBrutoEur float, ImpDescLinEur float,
+    ImpDescCabEur float, ImpNetoLinEur float, ImpDescEur float, ImpBaseEur float, PrecioNetoEur float, ImpIvaEur float, ImpReEur float,
+    ImpIrpfEur float, ImpTotalEur float, PrecioIIEur float,
     PRIMARY KEY (Id, Linea)
 );
 
 CREATE TABLE DocOfeVRes (
     Id int NOT NULL, Linea int NOT NULL, CodIva varchar(20), TipoIva float, TipoRe float,
+    TipoIrpf float, ImpBrutoLinMon float, ImpBrutoLinEur float, ImpDescLinMon float, ImpDescLinEur float, ImpNetoLinMon float, ImpNetoLinEur float,
+    ImpDescCabMon float, ImpDescCabEur float, ImpBaseMon float, ImpBaseEur float, ImpIvaMon float, ImpIvaEur float, ImpReMon float, ImpReEur float,
+    ImpIrpfMon float, ImpIrpfEur float, ImpTotalMon float, ImpTotalEur float,
     PRIMARY KEY (Id, Linea)
 );
 

@@ -435,6 +435,23 @@ Partial Class FDocs
     End Try
   End Sub
 
+  ' Each selected offer's lines, tax summary and totals worked out again by StrT.Doc.
+  Private Sub RecalcularToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecalcularToolStripMenuItem.Click
+    Try
+      For i As Integer = 0 To Me.StrGr.StrGr.SelectedRows.Count - 1
+        Dim z_Id As Integer = Me.StrGr.ValorI(0, Me.StrGr.StrGr.SelectedRows(i).Index)
+        If z_Id <> 0 Then
+          Dim z_Doc As New StrTrazabilidad.StrT.Doc
+          z_Doc.Tipo = Me.z_TipoDoc
+          z_Doc.Id = z_Id
+          z_Doc.Calcular()
+        End If
+      Next
+    Catch ex As Exception
+      SW.Util.MostrarError(ex, "")
+    End Try
+  End Sub
+
   Private Sub VistaPreviaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VistaPreviaMenuItem.Click
     Me.Imprimir(True)
   End Sub
