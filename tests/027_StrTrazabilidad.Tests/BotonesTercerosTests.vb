@@ -31,6 +31,8 @@ Public Class BotonesTercerosTests
         b.Sql("INSERT INTO TB_CALIDAD (CODIGO,DESCRIPCION) VALUES ('H3Q','Ficha H3')")
         b.Sql("DELETE FROM Sistema..L_Paises WHERE Pais='H3'")
         b.Sql("INSERT INTO Sistema..L_Paises (Pais,Nombre) VALUES ('H3','Pais H3')")
+        b.Sql("DELETE FROM Sistema..L_Provincias WHERE Pais='H3'")
+        b.Sql("INSERT INTO Sistema..L_Provincias (Pais,Provincia,Nombre) VALUES ('H3','H31','Provincia H3')")
         ' The report engine's tables, as its own structure check makes them.
         Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
         b.Sql("DELETE FROM ZI_INFORMES WHERE INFORME='H3INF'")
@@ -79,7 +81,7 @@ Public Class BotonesTercerosTests
             For Each p In {"BTipoCliente|H3C|TTipoCliente", "BAgente|H3G|TAgente", "BAgente3|H3G|TAgente3", "BComInterno|H3G|TComInterno",
                            "BTarifa|H3V|TTarifa", "BFormaPago|H3F|TFormaPago", "BFormaPagoPro|H3F|TFormaPagoPro", "BTipoFacturacion|H3T|TTipoFacturacion",
                            "BRuta|H3R|TRuta", "BAgencia|Transportes H33|TAgencia", "BAlbCFichaCalidad|H3Q|TAlbCFichaCalidad", "BPais|H3|TPais",
-                           "BDir2CodPais|H3|TDir2CodPais", "BFmtAlbV|H3INF|TFmtAlbV", "BObsAlbV|H3OBS|TObsAlbV",
+                           "BDir2CodPais|H3|TDir2CodPais", "BProvincia|H31|TProvincia", "BDir2CodProvincia|H31|TDir2CodProvincia", "BFmtAlbV|H3INF|TFmtAlbV", "BObsAlbV|H3OBS|TObsAlbV",
                            "BTipoP|H3P|TTipoP", "BAgente2|H3G|TAgente2", "BTarifaPro|H3K|TTarifaPro", "BTarifaPVP|H3V|TTarifaPVP", "BFmtAlbVII|H3INF|TFmtAlbVII",
                            "BFmtFraV|H3INF|TFmtFraV", "BFmtTarifa|H3INF|TFmtTarifa", "BObsFraV1|H3OBS|TObsFraV1", "BObsFraV2|H3OBS|TObsFraV2"}
                 Dim c = p.Split("|"c)

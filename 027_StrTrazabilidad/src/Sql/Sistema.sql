@@ -576,6 +576,43 @@ CREATE TABLE L_Paises (
     PRIMARY KEY (Pais)
 );
 
+CREATE TABLE L_Provincias (
+    Pais varchar(4) NOT NULL,
+    Provincia varchar(4) NOT NULL,
+    Nombre varchar(50),
+    Nombre2 varchar(50),
+    Comunidad varchar(8),
+    CodAlfa varchar(2),
+    CodPostal varchar(2),
+    Prefijo varchar(3),
+    Zona varchar(2),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
+    PRIMARY KEY (Pais, Provincia)
+);
+
+CREATE TABLE L_Localidades (
+    Localidad varchar(15) NOT NULL,
+    Poblacion varchar(50),
+    CodPostal varchar(15),
+    Pais varchar(4),
+    Provincia varchar(4),
+    km decimal(9,4),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    Observacion text,
+    PRIMARY KEY (Localidad)
+);
+
 CREATE TABLE T_Modulos (
     IdModulo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Modulo varchar(25) NOT NULL,

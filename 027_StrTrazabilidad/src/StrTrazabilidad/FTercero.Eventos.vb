@@ -78,6 +78,14 @@ Namespace StrTrazabilidad
             If Cod <> "" Then t.Text = Cod
         End Sub
 
+        ' The province of each address, among its country's, as FTercerosCentro picks it.
+        Private Sub BProvincia_Click(sender As Object, e As EventArgs) Handles BProvincia.Click, BDir2CodProvincia.Click
+            Dim t As TextBox = If(sender Is BProvincia, TProvincia, TDir2CodProvincia)
+            Dim Pais As String = If(sender Is BProvincia, TPais, TDir2CodPais).Text
+            Dim Cod As String = _ST.Core.Empresa.Provincias.Seleccionar("", Pais)
+            If Cod <> "" Then t.Text = Cod
+        End Sub
+
         Private Sub BFmt_Click(sender As Object, e As EventArgs) Handles BFmtAlbV.Click, BFmtAlbVII.Click, BFmtFraV.Click, BFmtTarifa.Click
             Dim t As Control = Controls.Find("T" & CType(sender, Control).Name.Substring(1), True).FirstOrDefault
             Dim Cod As String = New DrameZa.ControlImpresion(_ST.Core.dbE).SeleccionaCodigoInforme()
