@@ -72,6 +72,12 @@ Public Class BotonesOfertasTests
             Base027.Clic(Base027.Ctl(l, "EdLineasMenuItem"))
             Base027.Pausa(500)
             Assert.True(visto = "Registros de líneas|1|A1", visto & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            ' An offer without lines opens too (its header shown, no lines).
+            b.Sql("DELETE FROM DocOfeCLin WHERE Id=" & ids(1))
+            Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
+            f = Base027.Abierto("FDoc")
+            Assert.True("H2|REF-H2" = DirectCast(Base027.Ctl(f, "TTercero"), Control).Text & "|" & DirectCast(Base027.Ctl(f, "TReferencia"), Control).Text, String.Join(" / ", b.Dialogos.Vistos))
+            f.Close()
             l.Close()
         End Using
     End Sub

@@ -36,7 +36,7 @@ Partial Public Class FDoc
                 TCentro.Text = z_Doc.ValorCampoCabecera("CodCentro")
                 TFecha.Text = z_Doc.ValorCampoCabecera("Fecha", "d")
                 TReferencia.Text = z_Doc.ValorCampoCabecera("Referencia")
-                For Each Dr As DataRow In z_Doc.DTL(True).Rows
+                For Each Dr As DataRow In If(z_Doc.DTL(True), New DataTable).Rows
                     Dim i As Integer = StrGrLineas.StrGr.Rows.Add()
                     With StrGrLineas.StrGr.Rows(i)
                         .Cells(_ColLinea).Value = Dr("Linea")
