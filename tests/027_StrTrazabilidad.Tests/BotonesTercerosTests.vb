@@ -33,6 +33,8 @@ Public Class BotonesTercerosTests
         b.Sql("INSERT INTO Sistema..L_Paises (Pais,Nombre) VALUES ('H3','Pais H3')")
         b.Sql("DELETE FROM Sistema..L_Provincias WHERE Pais='H3'")
         b.Sql("INSERT INTO Sistema..L_Provincias (Pais,Provincia,Nombre) VALUES ('H3','H31','Provincia H3')")
+        b.Sql("DELETE FROM Sistema..L_Localidades WHERE Localidad='H3L'")
+        b.Sql("INSERT INTO Sistema..L_Localidades (Localidad,Poblacion) VALUES ('H3L','Pueblo H3')")
         ' The report engine's tables, as its own structure check makes them.
         Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
         b.Sql("DELETE FROM ZI_INFORMES WHERE INFORME='H3INF'")
@@ -213,7 +215,7 @@ Public Class BotonesTercerosTests
             n.Close()
             Dim f = b.Mostrar(New StrTrazabilidad.FTercerosCentro With {._CodTercero = "H33A", ._TipoTercero = "H3C", ._CodCentro = "01"})
             For Each p In {"BAgente|H3G|TAgente", "BAgente2|H3G|TAgente2", "BAgente3|H3G|TAgente3", "BComInterno|H3G|TComInterno", "BTarifa|H3V|TTarifa", "BTarifaPVP|H3V|TTarifaPVP", "BFormaPago|H3F|TFormaPago",
-                           "BTipoFacturacion|H3T|TTipoFacturacion", "BRuta|H3R|TRuta", "BPais|H3|TPais", "BObsFraV2|H3OBS|TObsFraV2"}
+                           "BTipoFacturacion|H3T|TTipoFacturacion", "BRuta|H3R|TRuta", "BPais|H3|TPais", "BLocalidad|H3L|TLocalidad", "BObsFraV2|H3OBS|TObsFraV2"}
                 Dim c = p.Split("|"c)
                 Pulsar(b, f, c(0), c(1))
                 Assert.True(Texto(f, c(2)) = If(c(0) = "BObsFraV2", "Entregar antes de las 8", c(1)), c(0) & ": " & Texto(f, c(2)) & " / " & String.Join(" / ", b.Dialogos.Vistos))

@@ -83,6 +83,10 @@ Namespace StrTrazabilidad
             If Cod <> "" Then TProvincia.Text = Cod
         End Sub
 
+        Private Sub BLocalidad_Click(sender As Object, e As EventArgs) Handles BLocalidad.Click
+            _ST.Core.Sistema.Localidades.WinPantallaSeleccionar(TLocalidad, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+        End Sub
+
         Private Sub BTarifaLista_Click(sender As Object, e As EventArgs) Handles BTarifaLista.Click
             StrT.Datos.Tarifas.Seleccionar(TTarifaLista, False, "", "Seleccione tarifa", "")
         End Sub
