@@ -7,6 +7,14 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' party (payment addresses, slaughter data, the NIF check, a new e-mail, the notes).
 ''' </summary>
 Public Class BotonesTercerosTests
+    Implements IDisposable
+
+    ' The tariffs made here go after each test: FTarifas' tests edit the tariff in focus of its list.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa IN ('H3V','H3K','H3W')")
+        End Using
+    End Sub
 
     ' Third party H33A, a customer type, an agent, a sales tariff, a payment form, an invoicing
     ' type, a route, an agency (of another third party), a quality sheet, a country and a report.
