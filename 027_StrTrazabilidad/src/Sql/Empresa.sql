@@ -5395,6 +5395,8 @@ CREATE TABLE TB_TERCEROS (
     SERIE_IVA varchar(50),
     SERIE_IVA_P varchar(50),
     ESTADO_PREDET varchar(50),
+    -- The company of the third party, which the third-party picker (Terceros.WinPantallaSeleccionarTercero) filters on.
+    EMPRESA varchar(20),
     PRIMARY KEY (COD_TERCERO)
 );
 

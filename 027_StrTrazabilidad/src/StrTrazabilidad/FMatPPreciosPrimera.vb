@@ -162,6 +162,10 @@ Public Class FMatPPreciosPrimera
         MostrarCalendario(TFecha_0)
     End Sub
 
+    Private Sub BCliente_Click(sender As Object, e As EventArgs) Handles BCliente.Click
+        _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TCliente, True, True, "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "", "A", Nothing)
+    End Sub
+
     Private Sub BFecha_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BFecha_1.Click
         MostrarCalendario(TFecha_1)
     End Sub

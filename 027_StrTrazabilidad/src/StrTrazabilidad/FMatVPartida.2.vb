@@ -153,7 +153,7 @@ Partial Public Class FMatVPartida
         End Try
     End Sub
 
-    Private Sub BImprimirLiqPrevista_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BImprimirLiqPrevista_Click(sender As System.Object, e As System.EventArgs) Handles BImprimirLiqPrevista.Click
         Try
             ' Checking ChLiquidado also shows BImprimirTalon through CheckedChanged. The form must
             ' save successfully before anything is printed.

@@ -9,6 +9,13 @@ Namespace StrTrazabilidad
         ''' Nuevo adds an animal line to the saved lot; Cancelar closes, OK once a lot is saved.
         ''' </summary>
         Private Sub FMatVPartida_Load(sender As Object, e As EventArgs) Handles Me.Load
+            ' The purchase's third party, the broker and the carrier: type, code and centre pickers with their names.
+            _ClEvT = New CalriRia.__Core.__Empresa.__Terceros.__EventosTercero(_ST.Core)
+            _ClEvT.AsignarEventos(True, "P", BTipoTercero, LTipoTercero, BTercero, TTercero, BCentro, TCentro, Nothing, LTipoTerceroNombre, LTercero, LCentro)
+            _ClEvEntrador = New CalriRia.__Core.__Empresa.__Terceros.__EventosTercero(_ST.Core)
+            _ClEvEntrador.AsignarEventos(True, "P", BEntradorTipo, LEntradorTipo, BEntradorTercero, TEntradorTercero, BEntradorCentro, TEntradorCentro, Nothing, LEntradorTipoNombre, LEntradorTerceroNombre, LEntradorCentroNombre)
+            _ClEvTTte = New CalriRia.__Core.__Empresa.__Terceros.__EventosTercero(_ST.Core)
+            _ClEvTTte.AsignarEventos(True, "P", BTteTipo, LTteTipo, BTteCodigo, TTteCodigo, BTteCentro, TTteCentro, Nothing, LTteTipoNombre, LTteCodigoNombre, LTteCentroNombre)
             If z_Id <> 0 Then
                 RellenaPartida()
             ElseIf Not IsDate(TFecha.Text) Then
@@ -33,6 +40,25 @@ Namespace StrTrazabilidad
         Private Sub TSB_Nuevo_Click(sender As Object, e As EventArgs) Handles TSB_Nuevo.Click
             If z_Id = 0 Then MsgBox("Grabe antes la partida") : Return
             StrT.Doc.MatV.Partidas.PantallaNuevaLinea(z_Id)
+        End Sub
+
+        Private Sub BFecha_Click(sender As Object, e As EventArgs) Handles BFecha.Click, BFechaCierre.Click
+            MostrarCalendario(If(sender Is BFecha, TFecha, TFechaCierre))
+        End Sub
+
+        ''' <summary>Generar liquidación de compra: the lot's purchase settlement, as the hidden maquila button generates its own.</summary>
+        Private Sub TSB_LiquidarCompra_Click(sender As Object, e As EventArgs) Handles TSB_LiquidarCompra.Click
+            Dim ListaMsg As New SW.FListaMensajes
+            If StrT.Doc.MatV.Partidas.GenerarLiquidacion("C", z_Id, ListaMsg) Then ListaMsg.NuevaLinea("Liquidación generada")
+            ListaMsg.ShowDialog()
+            RellenaPartida()
+        End Sub
+
+        ''' <summary>Recalcular pesos: each animal's net weights and the lot's totals rebuilt from the gross weights.</summary>
+        Private Sub TSB_Pesos_Click(sender As Object, e As EventArgs) Handles TSB_Pesos.Click
+            For Each r As DataRow In _Sesion.Db.DataTable("SELECT Linea FROM MV_PartidasLin WHERE Id=" & z_Id, Nothing, "Table", False).Rows
+                StrT.Doc.MatV.Partidas.ColocarPesos(z_Id, CInt(r(0)))
+            Next
         End Sub
 
         Private Sub TSB_Cancelar_Click(sender As Object, e As EventArgs) Handles TSB_Cancelar.Click

@@ -20,6 +20,7 @@ Namespace StrTrazabilidad
                 Dim Filtro As String = "C.FechaAnulacion IS NULL" & q.CondicionFechas("C.Fecha", TFechaDesde.Text, TFechaHasta.Text)
                 If TTercero.Text <> "" Then Filtro &= " AND C.CodTercero=" & q.PonComillas(TTercero.Text)
                 Filtro &= q.DimeFiltroSucesivo("C", "Comercial", TComercial.Text)
+                _UltimoFiltro = Filtro
                 ' The listing chosen in CoLista, else the lots with their animals.
                 Dim Sql As String = SqlListado(Filtro)
                 If Sql = "" Then Sql = "SELECT C.Id,C.Serie,C.Numero,C.Fecha,C.CodTercero,C.Guia,C.Explotacion,C.Estado," &
@@ -34,7 +35,7 @@ Namespace StrTrazabilidad
             End Try
         End Function
 
-        Private Sub TSB_RehacerLista_Click(sender As Object, e As EventArgs) Handles TSB_RehacerLista.Click
+        Private Sub TSB_RehacerLista_Click(sender As Object, e As EventArgs) Handles TSB_RehacerLista.Click, RehacerListaMenuItem.Click
             RellenaLista()
         End Sub
 
@@ -43,21 +44,21 @@ Namespace StrTrazabilidad
             RellenaLista()
         End Sub
 
-        Private Sub TSB_Editar_Click(sender As Object, e As EventArgs) Handles TSB_Editar.Click
+        Private Sub TSB_Editar_Click(sender As Object, e As EventArgs) Handles TSB_Editar.Click, EditarMenuItem.Click
             Dim dr As DataRow = _StrGrid.FilaActual
             If dr Is Nothing Then Return
             StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(dr("Id")))
             RellenaLista()
         End Sub
 
-        Private Sub TSB_Cerrar_Click(sender As Object, e As EventArgs) Handles TSB_Cerrar.Click
+        Private Sub TSB_Cerrar_Click(sender As Object, e As EventArgs) Handles TSB_Cerrar.Click, CerrarMenuItem.Click
             Close()
         End Sub
 
         ''' <summary>Selección > Comenzar matanza: the selected pending lots go to "E" (en matanza), their animals get today's slaughter date and the next slaughter orders.</summary>
-        Private Sub SeleccionComenzarMatanzaMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionComenzarMatanzaMenuItem.Click
+        Private Sub SeleccionComenzarMatanzaMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionComenzarMatanzaMenuItem.Click, ActualComenzarMatanzaMenuItem.Click
             Try
-                Dim Ids = StrT.Datos.Grid.Seleccion(_StrGrid)
+                Dim Ids = If(sender Is ActualComenzarMatanzaMenuItem, {IdActual().ToString}, StrT.Datos.Grid.Seleccion(_StrGrid))
                 If Ids Is Nothing OrElse Ids.Length = 0 Then Return
                 Dim Orden As Integer = StrT.Doc.MatV.Partidas.UltimoOrdenMatanza(False)
                 For Each Id In Ids

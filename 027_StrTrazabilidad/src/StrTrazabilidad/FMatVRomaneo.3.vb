@@ -168,7 +168,7 @@ Partial Public Class FMatVRomaneo
         End Try
     End Sub
 
-    Private Sub MaestroDeLíneasDePartidasToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MaestroDeLíneasDePartidasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MaestroDeLíneasDePartidasMenuItem.Click
         Try
             ' For non-administrators the menu item does nothing and shows no message.
             If _ST.Core.Sistema.EsAdministrador Then _ST.Core.Empresa.MatV.Partidas.Lineas.WinPantallaMaestro()

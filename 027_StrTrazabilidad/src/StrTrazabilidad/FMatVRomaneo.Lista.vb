@@ -47,7 +47,7 @@ Namespace StrTrazabilidad
         End Function
 
         ''' <summary>The list of the filter, on opening and on Rehacer lista.</summary>
-        Private Sub FMatVRomaneo_Load(sender As Object, e As EventArgs) Handles Me.Load, TSB_RehacerLista.Click
+        Private Sub FMatVRomaneo_Load(sender As Object, e As EventArgs) Handles Me.Load, TSB_RehacerLista.Click, RehacerListaMenuItem.Click
             RellenaLv()
         End Sub
 

@@ -1,0 +1,65 @@
+Namespace StrTrazabilidad
+
+    ' The lots list's buttons and menu items that the first commit joins to nothing: the list
+    ' copied, the lots' counters, the MVP reports over the list's filter, the MatV listings, the
+    ' lot in focus or the chosen lots printed in their format, the romaneo of the lot in focus,
+    ' and the filter's pickers and calendars.
+    Partial Public Class FMatVPartidas
+
+        Private Sub TSB_Copiar_Click(sender As Object, e As EventArgs) Handles TSB_Copiar.Click, CopiarListaMenuItem.Click
+            _StrGrid.Copiar(False, False)
+        End Sub
+
+        Private Sub ContadoresMenuItem_Click(sender As Object, e As EventArgs) Handles ContadoresMenuItem.Click
+            StrT.Datos.Contadores.Mostrar("MP")
+        End Sub
+
+        Private Sub InformesACStrInformesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InformesACStrInformesToolStripMenuItem.Click
+            _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme("MVP", _UltimoFiltro)
+        End Sub
+
+        Private Sub DefinirListadosPantallaMenuItem_Click(sender As Object, e As EventArgs) Handles DefinirListadosPantallaMenuItem.Click
+            _ST.Core.Conexion.Listados.WinPantallaListados(CalriRia.__Core.__Herramientas.__Listados.Tipos.MatV.ToString)
+        End Sub
+
+        Private Sub TSB_Imprimir_Click(sender As Object, e As EventArgs) Handles TSB_Imprimir.Click, ImprimirMenuItem.Click
+            If IdActual() <> 0 Then _ST.Core.Empresa.MatV.Partidas.ImprimirPartida(IdActual(), New DrameZa.ControlImpresion.ConfiguracionImpresion)
+        End Sub
+
+        Private Sub SeleccionImprimirMenu_Click(sender As Object, e As EventArgs) Handles SeleccionImprimirMenu.Click
+            Dim Ids = StrT.Datos.Grid.Seleccion(_StrGrid)
+            If Ids Is Nothing Then Return
+            For Each Id In Ids
+                _ST.Core.Empresa.MatV.Partidas.ImprimirPartida(CInt(Id), New DrameZa.ControlImpresion.ConfiguracionImpresion)
+            Next
+        End Sub
+
+        Private Sub TSB_Romaneo_Click(sender As Object, e As EventArgs) Handles TSB_Romaneo.Click, ActualRomaneoMenuItem.Click
+            If IdActual() <> 0 Then StrT.Doc.MatV.PantallaRomaneos(MdiParent, IdActual())
+        End Sub
+
+        Private Sub BTercero_Click(sender As Object, e As EventArgs) Handles BTercero.Click
+            _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TTercero, True, False, "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "", "A", LTercero)
+        End Sub
+
+        Private Sub BTipo_Click(sender As Object, e As EventArgs) Handles BTipo.Click
+            _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(TTipo, False, "P", LTipo)
+        End Sub
+
+        Private Sub BEntradorCodigo_Click(sender As Object, e As EventArgs) Handles BEntradorCodigo.Click
+            _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TEntradorCodigo, True, False, "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "", "A", Nothing)
+        End Sub
+
+        Private Sub BEntradorTipo_Click(sender As Object, e As EventArgs) Handles BEntradorTipo.Click
+            _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(TEntradorTipo, False, "P", Nothing)
+        End Sub
+
+        ''' <summary>The date "..." buttons: the calendar into the box beside each (BFechaDesde → TFechaDesde, …).</summary>
+        Private Sub BFecha_Click(sender As Object, e As EventArgs) Handles BFechaDesde.Click, BFechaHasta.Click, BFechaCierreDesde.Click, BFechaCierreHasta.Click, BFechaExpDesde.Click, BFechaExpHasta.Click
+            Dim b As Control = DirectCast(sender, Control)
+            SW.Util.MostrarCalendario(b.Parent.Controls("T" & b.Name.Substring(1)))
+        End Sub
+
+    End Class
+
+End Namespace
