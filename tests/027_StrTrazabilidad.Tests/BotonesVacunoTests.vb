@@ -100,4 +100,252 @@ Public Class BotonesVacunoTests
         End Using
     End Sub
 
+    ' Romaneo of a lot (Doc.MatV.PantallaRomaneos): Sexo's "..." filters the carcasses (Lista ›
+    ' Rehacer lista); Editar opens the carcass's card, Modificar peso bruto weighs it again (its net
+    ' follows), Selección › Cambiar › Precinto 3 seals the chosen ones, Ver trazabilidad opens the
+    ' traceability of its element; Cerrar pantalla closes.
+    <Fact>
+    Public Sub Romaneo_SexoElegido_FichaPesoPrecintoYTrazabilidad()
+        Using b As New Base027
+            b.Sql("DELETE FROM MV_Sexos WHERE Sexo IN ('M', 'H')")
+            b.Sql("INSERT INTO MV_Sexos (Sexo, Descripcion) VALUES ('M', 'Macho'), ('H', 'Hembra')")
+            Dim id = Lote(b, "H33C", "E", "ES333000001|M|300|20", "ES333000002|H|280|20")
+            b.Sql("UPDATE MV_PartidasLin SET IdElem='H33C2' WHERE Id=" & id & " AND Linea=2")
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatVRomaneo") =
+                Sub(r)
+                    b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                            DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "Hembra"
+                                                            Base027.Llamar(s, "Aceptar")
+                                                            s.DialogResult = DialogResult.OK
+                                                        End Sub
+                    Base027.Clic(Base027.Ctl(r, "BSexo"))
+                    Base027.Clic(Base027.Ctl(r, "RehacerListaMenuItem"))
+                    Dim v = Vista(r)
+                    vistos.Add(Texto(r, "TSexo") & "|" & String.Join(",", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetRowCellValue(i, "Crotal").ToString)))
+                    v.FocusedRowHandle = 0
+                    b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(l)
+                                                                   vistos.Add(Texto(l, "TCrotal"))
+                                                                   l.Close()
+                                                               End Sub
+                    Base027.Clic(Base027.Ctl(r, "TSB_Editar"))
+                    Responder(b, "310")
+                    Base027.Clic(Base027.Ctl(r, "ModificarPesoBrutoToolStripMenuItem"))
+                    v.SelectAll()
+                    Responder(b, "733")
+                    Base027.Clic(Base027.Ctl(r, "SeleccionCambiarPrecinto3MenuItem"))
+                    b.Dialogos.Acciones("FTrazabilidad") = Sub(t)
+                                                               vistos.Add(CStr(Base027.Ctl(t, "z_IdOrigen")))
+                                                               t.Close()
+                                                           End Sub
+                    v.FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(r, "VerTrazabilidadToolStripMenuItem"))
+                    Base027.Clic(Base027.Ctl(r, "CerrarMenuItem"))
+                    vistos.Add(r.Visible.ToString)
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
+            Assert.True({"H|ES333000002", "ES333000002", "H33C2", "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("1:300|-|- 2:310|290|733", b.Valor("SELECT GROUP_CONCAT(Linea || ':' || CAST(PesoBruto AS INTEGER) || '|' || COALESCE(CAST(PesoNeto AS INTEGER), '-') || '|' || COALESCE(Precinto3, '-'), ' ') FROM (SELECT * FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)"))
+        End Using
+    End Sub
+
+    ' The lot's card as the list's Editar opens it (Doc.MatV.Partidas.PantallaEditarPartida): the
+    ' type's and the carrier's "..." with their names, the date's calendar, saved; Recalcular pesos
+    ' rebuilds the animals' nets; the lines list (Rehacer lista) shows the animals, Editar opens the
+    ' one chosen, Cambiar precio prices it, Mover selección moves the other to another lot (the
+    ' totals follow); Precios opens the lot's prices; Imprimir liquidación prevista marks the lot
+    ' settled and previews it in MatVFmtLiqPrevista.
+    <Fact>
+    Public Sub Partida_TipoYTransportistaElegidos_FechaPesosYLiquidacionPrevista()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3P', 'Ganaderos H33', 'P')")
+            Dim otro = Lote(b, "H33G", "P", "ES336000001|M|0|0")
+            Dim id = Lote(b, "H33D", "P", "ES334000001|M|300|20", "ES334000002|H|250|10")
+            Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+            For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+                b.Sql("DELETE FROM " & t & " WHERE INFORME='MVL33'")
+            Next
+            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('MVL33', 'Liquidacion', 'Matanza', 1, 0, 0, 1, 1, 'DX')")
+            b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('MVL33', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'C.ID,C.CODTERCERO', 'MV_Partidas C', 'C.ID', 1)")
+            b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('MVL33', 1, 1, 1, 'C', 'CODTERCERO', 1, 0, 0, 0)")
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MatVFmtLiqPrevista'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MatVFmtLiqPrevista', 'MVL33', '*', '*', '*')")
+            b.ST.Core.IniciarParametros = True
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatVPartida") =
+                Sub(p)
+                    ElegirEnLista(b, "H3P")
+                    Base027.Clic(Base027.Ctl(p, "BTipoTercero"))
+                    vistos.Add(Texto(p, "LTipoTercero") & "|" & Texto(p, "LTipoTerceroNombre"))
+                    ElegirEnLista(b, "H3P")
+                    Base027.Clic(Base027.Ctl(p, "BTteTipo"))
+                    vistos.Add(Texto(p, "LTteTipo") & "|" & Texto(p, "LTteTipoNombre"))
+                    Fecha(b, Today.AddDays(-1))
+                    Base027.Clic(Base027.Ctl(p, "BFecha"))
+                    Base027.Clic(Base027.Ctl(p, "TSB_Grabar"))
+                    Base027.Clic(Base027.Ctl(p, "TSB_Pesos"))
+                    ' The lines list: its animals, the one chosen edited, priced, moved to the other lot.
+                    Dim lv = DirectCast(Base027.Ctl(p, "LV"), ListView)
+                    DirectCast(Base027.Ctl(p, "TabC"), TabControl).SelectedTab = DirectCast(Base027.Ctl(p, "TabDetalle"), TabPage)
+                    Base027.Pausa()
+                    Base027.Clic(Base027.Ctl(p, "TSB_Lista"))
+                    vistos.Add(String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & ":" & i.SubItems(1).Text)))
+                    lv.Items(0).Selected = True
+                    b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(l)
+                                                                   vistos.Add(Texto(l, "TCrotal"))
+                                                                   l.Close()
+                                                               End Sub
+                    Base027.Clic(Base027.Ctl(p, "TSB_Editar"))
+                    lv.Items(0).Selected = True
+                    Responder(b, "2.5")
+                    Base027.Clic(Base027.Ctl(p, "TSB_PrecioSeleccion"))
+                    lv.Items(0).Selected = False
+                    lv.Items(1).Selected = True
+                    Responder(b, otro)
+                    Base027.Clic(Base027.Ctl(p, "MoverAOtraPartidaMenuItem"))
+                    b.Dialogos.Acciones("FMatVPrecios") = Sub(f)
+                                                              vistos.Add(f.Text)
+                                                              f.Close()
+                                                          End Sub
+                    DirectCast(Base027.Ctl(p, "TabC"), TabControl).SelectedTab = DirectCast(Base027.Ctl(p, "TabLiqPrevista"), TabPage)
+                    Base027.Pausa()
+                    Base027.Clic(Base027.Ctl(p, "BPrecios"))
+                    Dim antes = b.Dialogos.Vistos.Count
+                    Base027.Clic(Base027.Ctl(p, "BImprimirLiqPrevista"))
+                    Base027.Pausa(500)
+                    vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Select(Function(x) If(x.Contains("previa") OrElse x.Contains("Page 1"), "vista previa", x)))
+                    p.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(id))
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MatVFmtLiqPrevista'")
+            b.ST.Core.IniciarParametros = True
+            Assert.True({"H3P|Ganaderos H33", "H3P|Ganaderos H33", "1:ES334000001,2:ES334000002", "ES334000001", "Precios de la partida " & id, "vista previa"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("H3P|" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "|1|280|1", b.Valor("SELECT TipoTercero || '|' || substr(Fecha, 1, 10) || '|' || N_Animales || '|' || CAST(PesoNeto AS INTEGER) || '|' || Liquidado FROM MV_Partidas WHERE Id=" & id))
+            Assert.Equal("280|2.5 ES334000002", b.Valor("SELECT GROUP_CONCAT(CAST(PesoNeto AS INTEGER) || '|' || PrecioCompra, ' ') FROM MV_PartidasLin WHERE Id=" & id) & " " & b.Valor("SELECT GROUP_CONCAT(Crotal, ',') FROM MV_PartidasLin WHERE Crotal='ES334000002' AND Id=" & otro))
+        End Using
+    End Sub
+
+    ' The pigs' first-grade prices (INICIAR:MATANZA:PORCINO:PRECIOS_PRIMERA): the supplier's "..."
+    ' fills the filter that Rehacer lista applies.
+    <Fact>
+    Public Sub PreciosPrimera_ProveedorElegido_FiltraLaLista()
+        Using b As New Base027
+            For Each t In {"H33E", "H33F"}
+                b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & t & "'")
+                b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('" & t & "', 'Granja " & t & "', 'A')")
+                b.Sql("DELETE FROM TB_CABLIQ WHERE COD_LIQ='L" & t & "'")
+                b.Sql("INSERT INTO TB_CABLIQ (COD_LIQ, COD_TERCERO, PARTIDA, FECHA_COMPRA, FECHA_MATANZA) VALUES ('L" & t & "', '" & t & "', 'P" & t & "', '" & Today.ToString("yyyy-MM-dd") & "', '" & Today.ToString("yyyy-MM-dd") & "')")
+                b.Sql("DELETE FROM TB_PRECIOS_PRIMERA WHERE COD_LIQ='L" & t & "'")
+                b.Sql("INSERT INTO TB_PRECIOS_PRIMERA (COD_LIQ, Precio_primera, Importe_base, KG_Canales, Precio_testigo, DIVISA) VALUES ('L" & t & "', 2, 100, 50, 1.8, 'EUR')")
+            Next
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatPPreciosPrimera") =
+                Sub(f)
+                    ElegirEnLista(b, "H33F")
+                    Base027.Clic(Base027.Ctl(f, "BCliente"))
+                    Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
+                    vistos.Add(Texto(f, "TCliente") & "|" & String.Join(",", DirectCast(Base027.Ctl(f, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text)))
+                    f.Close()
+                End Sub
+            StrTrazabilidad.ClMatanzaPorcino.Liquidaciones.PantallaPreciosPrimera(Nothing)
+            Assert.True({"H33F|LH33F,TOTAL"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' Lots list, Actual: Conformar makes the graded lot definitive, Lista de elementos lists its
+    ' animals, Anular annuls it with the reason asked (it leaves the list); Borrar is refused to all
+    ' but the system's administrator.
+    <Fact>
+    Public Sub Partidas_ConformarListaDeElementosAnularYBorrar()
+        Using b As New Base027
+            Dim id = Lote(b, "H33H", "E", "ES337000001|M|300|20")
+            b.Sql("UPDATE MV_PartidasLin SET Clasificacion='R3' WHERE Id=" & id)
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatVPartidas") =
+                Sub(lista)
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33H"
+                    Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
+                    Vista(lista).FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(lista, "ActualConformarMenuItem"))
+                    vistos.Add(b.Valor("SELECT Estado FROM MV_Partidas WHERE Id=" & id))
+                    b.Dialogos.Acciones("FLV") = Sub(f)
+                                                     vistos.Add(String.Join(",", DirectCast(Base027.Ctl(f, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text)))
+                                                     f.Close()
+                                                 End Sub
+                    Vista(lista).FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(lista, "ListaDeElementosToolStripMenuItem"))
+                    Dim antes = b.Dialogos.Vistos.Count
+                    Vista(lista).FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(lista, "BorrarToolStripMenuItem"))
+                    vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Select(Function(x) If(x.Contains("Sólo el administrador"), "borrar rehusado", x)))
+                    Responder(b, "Guia errónea")
+                    Vista(lista).FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(lista, "AnularToolStripMenuItem"))
+                    vistos.Add(Vista(lista).RowCount.ToString)
+                    lista.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
+            Assert.True({"D", "ES337000001", "borrar rehusado", "0"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("Guia errónea|ADMIN", b.Valor("SELECT MotivoAnulacion || '|' || UsuarioAnulacion FROM MV_Partidas WHERE FechaAnulacion IS NOT NULL AND Id=" & id))
+        End Using
+    End Sub
+
+    ' The jobs the default printer (CUPS-PDF) has completed.
+    Private Shared Function Trabajos() As Integer
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
+    Private Shared Sub Esperar(b As Base027, trabajos As Integer)
+        Dim fin = Now.AddSeconds(20)
+        Do While BotonesVacunoTests.Trabajos() < trabajos AndAlso Now < fin
+            Base027.Pausa(500)
+        Loop
+    End Sub
+
+    ' Lots list: Imprimir (toolbar and Actual) prints the lot in focus, Selección › Imprimir each
+    ' lot chosen, in the lot's format (MV_Partida_FmtImpr) on the default printer.
+    <Fact>
+    Public Sub Partidas_ImprimirActualYSeleccion_SalenEnLaImpresora()
+        Using b As New Base027
+            Lote(b, "H33J", "P", "ES338000001|M|0|0")
+            Lote(b, "H33J", "P", "ES338000002|M|0|0")
+            Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+            For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+                b.Sql("DELETE FROM " & t & " WHERE INFORME='MVP33'")
+            Next
+            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('MVP33', 'Partida', 'Matanza', 1, 0, 0, 1, 1, 'DX')")
+            b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('MVP33', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'C.ID,C.CODTERCERO', 'MV_Partidas C', 'C.ID', 1)")
+            b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('MVP33', 1, 1, 1, 'C', 'CODTERCERO', 1, 0, 0, 0)")
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MV_Partida_FmtImpr'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MV_Partida_FmtImpr', 'MVP33', '*', '*', '*')")
+            b.ST.Core.IniciarParametros = True
+            Dim cuentas As New List(Of Integer)
+            Dim antes = Trabajos()
+            b.Dialogos.Acciones("FMatVPartidas") =
+                Sub(lista)
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33J"
+                    Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
+                    Vista(lista).FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(lista, "TSB_Imprimir"))
+                    Esperar(b, antes + 1)
+                    cuentas.Add(Trabajos() - antes)
+                    Vista(lista).SelectAll()
+                    Base027.Clic(Base027.Ctl(lista, "SeleccionImprimirMenu"))
+                    Esperar(b, antes + 3)
+                    cuentas.Add(Trabajos() - antes)
+                    lista.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MV_Partida_FmtImpr'")
+            b.ST.Core.IniciarParametros = True
+            Assert.True({1, 3}.SequenceEqual(cuentas), String.Join(" / ", cuentas) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class

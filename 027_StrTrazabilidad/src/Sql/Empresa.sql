@@ -1158,7 +1158,9 @@ CREATE TABLE MV_Partidas (
     TtePrecio float,
     TteImporte float,
     IdMatOrigen int,
-    Matadero varchar(20)
+    Matadero varchar(20),
+    -- The lot marked settled when its expected settlement is printed (Doc.MatV.Partidas.ImprimirLiqPrevistaDX).
+    Liquidado bit
 );
 
 CREATE TABLE MV_PartidasLin (

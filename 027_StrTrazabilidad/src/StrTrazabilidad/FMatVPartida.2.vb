@@ -15,7 +15,7 @@ Partial Public Class FMatVPartida
 
 
 #Region "Menu Contextual LV"
-    Private Sub TSB_PrecioSeleccion_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TSB_PrecioSeleccion_Click(sender As System.Object, e As System.EventArgs) Handles TSB_PrecioSeleccion.Click
         Try
             ' Prices can only be changed while the batch state is "P".
             If StrT.Doc.MatV.Partidas.DimeValorCampo(z_Id, "Estado") <> "P" Then
@@ -61,7 +61,7 @@ Partial Public Class FMatVPartida
             Util.MostrarError(ex)
         End Try
     End Sub
-    Private Sub MoverAOtraPartidaMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MoverAOtraPartidaMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MoverAOtraPartidaMenuItem.Click
         Try
 
             Dim ListaMsg As New FListaMensajes

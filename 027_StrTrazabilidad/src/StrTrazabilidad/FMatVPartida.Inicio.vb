@@ -61,6 +61,30 @@ Namespace StrTrazabilidad
             Next
         End Sub
 
+        ''' <summary>The lot's animals in the lines list (Rehacer lista), copied, the one chosen edited or its incidents shown.</summary>
+        Private Sub TSB_Lista_Click(sender As Object, e As EventArgs) Handles TSB_Lista.Click
+            StrT.Doc.MatV.Partidas.ListaElementos(z_Id, LV)
+        End Sub
+
+        Private Sub TSB_Copiar_Click(sender As Object, e As EventArgs) Handles TSB_Copiar.Click
+            SW.Form.Control.LV.Copiar(LV, True, False)
+        End Sub
+
+        Private Sub TSB_Editar_Click(sender As Object, e As EventArgs) Handles TSB_Editar.Click
+            If LV.SelectedItems.Count = 0 Then Return
+            StrT.Doc.MatV.Partidas.PantallaEditarLinea(z_Id, CInt(LV.SelectedItems(0).Text))
+            StrT.Doc.MatV.Partidas.ListaElementos(z_Id, LV)
+        End Sub
+
+        Private Sub TSB_Incidencias_Click(sender As Object, e As EventArgs) Handles TSB_Incidencias.Click
+            If LV.SelectedItems.Count > 0 Then StrT.Doc.MatV.Partidas.Linea.MostrarIncidencias(z_Id, CInt(LV.SelectedItems(0).Text))
+        End Sub
+
+        ''' <summary>Edición de precios / Precios: the lot's prices and livers, as the purchase settlement edits them.</summary>
+        Private Sub TSB_Precios_Click(sender As Object, e As EventArgs) Handles TSB_Precios.Click, BPrecios.Click
+            StrT.Doc.MatV.Partidas.EditarPreciosEHigados(z_Id)
+        End Sub
+
         Private Sub TSB_Cancelar_Click(sender As Object, e As EventArgs) Handles TSB_Cancelar.Click
             DialogResult = If(z_Id <> 0, DialogResult.OK, DialogResult.Cancel)
             Close()

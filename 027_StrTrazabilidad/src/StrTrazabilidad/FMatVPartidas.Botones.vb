@@ -34,6 +34,40 @@ Namespace StrTrazabilidad
             Next
         End Sub
 
+        ''' <summary>Conformar: the lot in focus, or each lot chosen, made definitive (all its animals graded).</summary>
+        Private Sub ActualConformarMenuItem_Click(sender As Object, e As EventArgs) Handles ActualConformarMenuItem.Click, ConformarToolStripMenuItem.Click
+            Dim Ids = If(sender Is ActualConformarMenuItem, {IdActual().ToString}, StrT.Datos.Grid.Seleccion(_StrGrid))
+            If Ids Is Nothing Then Return
+            For Each Id In Ids
+                StrT.Doc.MatV.Partidas.PasarADefinitivo(CInt(Id), sender Is ActualConformarMenuItem)
+            Next
+            RellenaLista()
+        End Sub
+
+        ''' <summary>Anular: the lot in focus, or the lots chosen with one reason asked once.</summary>
+        Private Sub AnularToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnularToolStripMenuItem.Click, AnularSeleccionMenuItem.Click
+            Dim Ids = If(sender Is AnularToolStripMenuItem, {IdActual().ToString}, StrT.Datos.Grid.Seleccion(_StrGrid))
+            If Ids Is Nothing Then Return
+            Dim Motivo As String = ""
+            For Each Id In Ids
+                StrT.Doc.MatV.Partidas.Anular(CInt(Id), Motivo, Motivo = "")
+            Next
+            RellenaLista()
+        End Sub
+
+        Private Sub BorrarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BorrarToolStripMenuItem.Click, BorrarSeleccionMenuItem.Click
+            Dim Ids = If(sender Is BorrarToolStripMenuItem, {IdActual().ToString}, StrT.Datos.Grid.Seleccion(_StrGrid))
+            If Ids Is Nothing Then Return
+            For Each Id In Ids
+                If Not StrT.Doc.MatV.Partidas.Borrar(CInt(Id), Id = Ids(0)) Then Exit For
+            Next
+            RellenaLista()
+        End Sub
+
+        Private Sub ListaDeElementosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListaDeElementosToolStripMenuItem.Click
+            If IdActual() <> 0 Then StrT.Doc.MatV.Partidas.ListaElementos(IdActual())
+        End Sub
+
         Private Sub TSB_Romaneo_Click(sender As Object, e As EventArgs) Handles TSB_Romaneo.Click, ActualRomaneoMenuItem.Click
             If IdActual() <> 0 Then StrT.Doc.MatV.PantallaRomaneos(MdiParent, IdActual())
         End Sub
