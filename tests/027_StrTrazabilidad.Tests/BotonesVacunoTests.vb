@@ -60,11 +60,15 @@ Public Class BotonesVacunoTests
     End Sub
 
     ' Lots list (Doc.MatV.Partidas.PantallaLista): the farmer's "..." and the date's calendar fill
-    ' the filter that Lista › Rehacer lista applies; Actual › Comenzar matanza starts the lot in
-    ' focus; Romaneo opens the romaneo of that lot, Actual › Editar its card; Cerrar pantalla closes.
+    ' the filter that Lista › Rehacer lista applies (the type's, the broker's and the other dates'
+    ' fill their boxes); Copiar copies the list; Actual › Comenzar matanza starts the lot in focus;
+    ' Romaneo (toolbar and Actual) opens the romaneo of that lot, Actual › Editar its card; Cerrar
+    ' pantalla closes.
     <Fact>
     Public Sub Partidas_FiltroElegido_ComenzarLaActual_SuRomaneoYSuFicha()
         Using b As New Base027
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3T'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3T', 'Tratantes H33', 'P')")
             Dim id = Lote(b, "H33A", "P", "ES331000001|M|0|0", "ES331000002|H|0|0")
             Lote(b, "H33B", "P", "ES332000001|M|0|0")
             Dim vistos As New List(Of String)
@@ -75,9 +79,30 @@ Public Class BotonesVacunoTests
                     Fecha(b, Today)
                     Base027.Clic(Base027.Ctl(lista, "BFechaDesde"))
                     vistos.Add(Texto(lista, "TTercero") & "|" & Texto(lista, "LTercero") & "|" & Texto(lista, "TFechaDesde"))
+                    ' The other pickers and calendars of the filter fill their boxes.
+                    ElegirEnLista(b, "H3T")
+                    Base027.Clic(Base027.Ctl(lista, "BTipo"))
+                    ElegirEnLista(b, "H33B")
+                    Base027.Clic(Base027.Ctl(lista, "BEntradorCodigo"))
+                    ElegirEnLista(b, "H3T")
+                    Base027.Clic(Base027.Ctl(lista, "BEntradorTipo"))
+                    vistos.Add(Texto(lista, "TTipo") & "|" & Texto(lista, "LTipo") & "|" & Texto(lista, "TEntradorCodigo") & "|" & Texto(lista, "TEntradorTipo"))
+                    Dim fechas As New List(Of String)
+                    For Each f In {"FechaHasta", "FechaCierreDesde", "FechaCierreHasta", "FechaExpDesde", "FechaExpHasta"}
+                        Fecha(b, Today.AddDays(fechas.Count))
+                        Base027.Clic(Base027.Ctl(lista, "B" & f))
+                        fechas.Add(Texto(lista, "T" & f))
+                    Next
+                    vistos.Add(String.Join(",", fechas))
                     Base027.Clic(Base027.Ctl(lista, "RehacerListaMenuItem"))
                     Dim v = Vista(lista)
                     vistos.Add(String.Join(",", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetRowCellValue(i, "CodTercero").ToString)))
+                    ' Copiar (toolbar and Lista) puts the list on the clipboard.
+                    For Each c In {"TSB_Copiar", "CopiarListaMenuItem"}
+                        Clipboard.Clear()
+                        Base027.Clic(Base027.Ctl(lista, c))
+                        vistos.Add(Clipboard.GetText().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length & "|" & Clipboard.GetText().Contains(vbTab & "H33A" & vbTab))
+                    Next
                     v.FocusedRowHandle = 0
                     Base027.Clic(Base027.Ctl(lista, "ActualComenzarMatanzaMenuItem"))
                     b.Dialogos.Acciones("FMatVRomaneo") = Sub(r)
@@ -85,6 +110,11 @@ Public Class BotonesVacunoTests
                                                               r.Close()
                                                           End Sub
                     Base027.Clic(Base027.Ctl(lista, "TSB_Romaneo"))
+                    b.Dialogos.Acciones("FMatVRomaneo") = Sub(r)
+                                                              vistos.Add(Texto(r, "TId") & "|" & Vista(r).RowCount)
+                                                              r.Close()
+                                                          End Sub
+                    Base027.Clic(Base027.Ctl(lista, "ActualRomaneoMenuItem"))
                     b.Dialogos.Acciones("FMatVPartida") = Sub(p)
                                                               vistos.Add(Texto(p, "TId") & "|" & Texto(p, "TTercero"))
                                                               p.Close()
@@ -95,7 +125,8 @@ Public Class BotonesVacunoTests
                     vistos.Add(lista.Visible.ToString)
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
-            Assert.True({"H33A|Ganadero H33A|" & Format(Today, "d"), "H33A", id & "|2", id & "|H33A", "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Dim dias = String.Join(",", Enumerable.Range(0, 5).Select(Function(i) Format(Today.AddDays(i), "d")))
+            Assert.True({"H33A|Ganadero H33A|" & Format(Today, "d"), "H3T|Tratantes H33|H33B|H3T", dias, "H33A", "2|True", "2|True", id & "|2", id & "|2", id & "|H33A", "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("E|2", b.Valor("SELECT Estado || '|' || (SELECT COUNT(*) FROM MV_PartidasLin L WHERE L.Id=C.Id AND OrdenMatanza IS NOT NULL) FROM MV_Partidas C WHERE Id=" & id))
         End Using
     End Sub
@@ -103,13 +134,23 @@ Public Class BotonesVacunoTests
     ' Romaneo of a lot (Doc.MatV.PantallaRomaneos): Sexo's "..." filters the carcasses (Lista ›
     ' Rehacer lista); Editar opens the carcass's card, Modificar peso bruto weighs it again (its net
     ' follows), Selección › Cambiar › Precinto 3 seals the chosen ones, Ver trazabilidad opens the
-    ' traceability of its element; Cerrar pantalla closes.
+    ' traceability of its element; the other pickers and calendars fill their boxes; Cerrar
+    ' pantalla closes.
     <Fact>
     Public Sub Romaneo_SexoElegido_FichaPesoPrecintoYTrazabilidad()
         Using b As New Base027
             b.Sql("DELETE FROM MV_Sexos WHERE Sexo IN ('M', 'H')")
             b.Sql("INSERT INTO MV_Sexos (Sexo, Descripcion) VALUES ('M', 'Macho'), ('H', 'Hembra')")
             Dim id = Lote(b, "H33C", "E", "ES333000001|M|300|20", "ES333000002|H|280|20")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3R'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3R', 'Recria H33', 'P')")
+            b.Sql("DELETE FROM MV_Razas WHERE Raza='R33'")
+            b.Sql("INSERT INTO MV_Razas (Raza, Descripcion) VALUES ('R33', 'Raza 33')")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='AV33'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('AV33', 'Vaca 33', 0)")
+            Dim sistema As SL.__DB = b.ST.Core.Conexion.Db(NorsaNia.__Conexion.BasesDeDatos.Config)
+            sistema.EjecutarSql("DELETE FROM L_Paises WHERE Pais='Z3'", False)
+            sistema.EjecutarSql("INSERT INTO L_Paises (Pais, Nombre, PaisOrigen, PaisCrianza) VALUES ('Z3', 'Pais 33', 1, 1)", False)
             b.Sql("UPDATE MV_PartidasLin SET IdElem='H33C2' WHERE Id=" & id & " AND Linea=2")
             b.Dialogos.Respuesta = DialogResult.Yes
             Dim vistos As New List(Of String)
@@ -141,11 +182,51 @@ Public Class BotonesVacunoTests
                                                            End Sub
                     v.FocusedRowHandle = 0
                     Base027.Clic(Base027.Ctl(r, "VerTrazabilidadToolStripMenuItem"))
+                    ' Actual › Editar as the toolbar's; Copiar (toolbar and Lista) copies the list;
+                    ' Anular clasificación del último is the STR user's only.
+                    b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(l)
+                                                                   vistos.Add(Texto(l, "TCrotal"))
+                                                                   l.Close()
+                                                               End Sub
+                    v.FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(r, "EditarMenuItem"))
+                    For Each c In {"TSB_Copiar", "CopiarListaMenuItem"}
+                        Clipboard.Clear()
+                        Base027.Clic(Base027.Ctl(r, c))
+                        vistos.Add(Clipboard.GetText().Contains(vbTab & "ES333000002" & vbTab).ToString)
+                    Next
+                    b.Sql("UPDATE MV_PartidasLin SET FechaClasificacion='" & Today.ToString("yyyy-MM-dd") & "' WHERE Id=" & id & " AND Linea=2")
+                    Dim antes = b.Dialogos.Vistos.Count
+                    Base027.Clic(Base027.Ctl(r, "AnularClasificaciónDelÚltimoToolStripMenuItem"))
+                    vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Select(Function(x) If(x.Contains("Sólo el usuario STR"), "sólo STR", x)))
+                    ' The other pickers and calendars of the filter fill their boxes.
+                    ElegirEnLista(b, "H33C")
+                    Base027.Clic(Base027.Ctl(r, "BTercero"))
+                    ElegirEnLista(b, "H3R")
+                    Base027.Clic(Base027.Ctl(r, "BTipo"))
+                    For Each p In {"BRaza|Raza 33", "BArticulo|Vaca 33", "BPaisOrigen|Pais 33", "BPaisCrianza|Pais 33"}
+                        Dim bp = p.Split("|"c)
+                        b.Dialogos.Acciones("FSeleccion") = Sub(x)
+                                                                DirectCast(Base027.Ctl(x, "TFiltro"), Control).Text = bp(1)
+                                                                Base027.Llamar(x, "Aceptar")
+                                                                x.DialogResult = DialogResult.OK
+                                                            End Sub
+                        Base027.Clic(Base027.Ctl(r, bp(0)))
+                    Next
+                    vistos.Add(String.Join("|", {"TTercero", "LTercero", "TTipo", "LTipo", "TRaza", "TArticulo", "TPaisOrigen", "TPaisCrianza"}.Select(Function(c) Texto(r, c))))
+                    Dim fechas As New List(Of String)
+                    For Each f In {"FechaDesde", "FechaHasta", "FechaNacDesde", "FechaNacHasta"}
+                        Fecha(b, Today.AddDays(-fechas.Count))
+                        Base027.Clic(Base027.Ctl(r, "B" & f))
+                        fechas.Add(Texto(r, "T" & f))
+                    Next
+                    vistos.Add(String.Join(",", fechas))
                     Base027.Clic(Base027.Ctl(r, "CerrarMenuItem"))
                     vistos.Add(r.Visible.ToString)
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
-            Assert.True({"H|ES333000002", "ES333000002", "H33C2", "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Dim dias = String.Join(",", Enumerable.Range(0, 4).Select(Function(i) Format(Today.AddDays(-i), "d")))
+            Assert.True({"H|ES333000002", "ES333000002", "H33C2", "ES333000002", "True", "True", "sólo STR", "H33C|Ganadero H33C|H3R|Recria H33|R33|AV33|Z3|Z3", dias, "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("1:300|-|- 2:310|290|733", b.Valor("SELECT GROUP_CONCAT(Linea || ':' || CAST(PesoBruto AS INTEGER) || '|' || COALESCE(CAST(PesoNeto AS INTEGER), '-') || '|' || COALESCE(Precinto3, '-'), ' ') FROM (SELECT * FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)"))
         End Using
     End Sub
@@ -308,17 +389,33 @@ Public Class BotonesVacunoTests
         Loop
     End Sub
 
+    ' The report chosen among those the filter names (FSeleccionaInforme).
+    Private Shared Sub ElegirInforme(b As Base027, codigo As String)
+        b.Dialogos.Acciones("FSeleccionaInforme") = Sub(s)
+                                                        Dim g = DirectCast(Base027.Ctl(s, "Grid"), DataGridView)
+                                                        Dim r = g.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells("INFORME").Value.ToString = codigo)
+                                                        g.ClearSelection()
+                                                        g.CurrentCell = r.Cells(0)
+                                                        r.Selected = True
+                                                        Base027.Clic(Base027.Ctl(s, "BAceptar"))
+                                                    End Sub
+    End Sub
+
     ' Lots list: Imprimir (toolbar and Actual) prints the lot in focus, Selección › Imprimir each
-    ' lot chosen, in the lot's format (MV_Partida_FmtImpr) on the default printer.
+    ' lot chosen, in the lot's format (MV_Partida_FmtImpr), Informes (MVP) the lots in the filter in
+    ' the report chosen, on the default printer; then the romaneo's prints.
     <Fact>
-    Public Sub Partidas_ImprimirActualYSeleccion_SalenEnLaImpresora()
+    Public Sub Partidas_YRomaneo_Imprimir_SalenEnLaImpresora()
         Using b As New Base027
             Lote(b, "H33J", "P", "ES338000001|M|0|0")
-            Lote(b, "H33J", "P", "ES338000002|M|0|0")
+            Dim id = Lote(b, "H33J", "E", "ES338000002|M|300|20")
             Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
             For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
-                b.Sql("DELETE FROM " & t & " WHERE INFORME='MVP33'")
+                b.Sql("DELETE FROM " & t & " WHERE INFORME IN ('MVP33', 'RMEM33')")
             Next
+            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('RMEM33', 'Canal', 'Matanza', 1, 0, 0, 1, 1, 'DX')")
+            b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('RMEM33', 1, 'Canal', 1, 'N', 1, 0.6, 1, 'L.ID,L.CROTAL', 'MV_Partidas C JOIN MV_PartidasLin L ON L.Id=C.Id', 'L.ID', 1)")
+            b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('RMEM33', 1, 1, 1, 'C', 'CROTAL', 1, 0, 0, 0)")
             b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('MVP33', 'Partida', 'Matanza', 1, 0, 0, 1, 1, 'DX')")
             b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('MVP33', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'C.ID,C.CODTERCERO', 'MV_Partidas C', 'C.ID', 1)")
             b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('MVP33', 1, 1, 1, 'C', 'CODTERCERO', 1, 0, 0, 0)")
@@ -339,12 +436,78 @@ Public Class BotonesVacunoTests
                     Base027.Clic(Base027.Ctl(lista, "SeleccionImprimirMenu"))
                     Esperar(b, antes + 3)
                     cuentas.Add(Trabajos() - antes)
+                    Vista(lista).FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(lista, "ImprimirMenuItem"))
+                    Esperar(b, antes + 4)
+                    cuentas.Add(Trabajos() - antes)
+                    ElegirInforme(b, "MVP33")
+                    Base027.Clic(Base027.Ctl(lista, "InformesACStrInformesToolStripMenuItem"))
+                    Esperar(b, antes + 5)
+                    cuentas.Add(Trabajos() - antes)
                     lista.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MV_Partida_FmtImpr'")
             b.ST.Core.IniciarParametros = True
-            Assert.True({1, 3}.SequenceEqual(cuentas), String.Join(" / ", cuentas) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            ' The romaneo of one of the lots: Imprimir (toolbar and Actual) the carcass in focus in the
+            ' report chosen among the EM ones, Informes (RM) the carcasses in the filter; its
+            ' toolbar's Cerrar closes it.
+            b.Dialogos.Acciones("FMatVRomaneo") =
+                Sub(r)
+                    Vista(r).FocusedRowHandle = 0
+                    For Each c In {"TSB_Imprimir", "ImprimirMenuItem", "InformesACStrInformesToolStripMenuItem"}
+                        ElegirInforme(b, "RMEM33")
+                        Base027.Clic(Base027.Ctl(r, c))
+                        Esperar(b, antes + cuentas.Last + 1)
+                        cuentas.Add(Trabajos() - antes)
+                    Next
+                    Base027.Clic(Base027.Ctl(r, "TSB_Cerrar"))
+                    cuentas.Add(If(r.Visible, -1, 0))
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
+            Assert.True({1, 3, 4, 5, 6, 7, 8, 0}.SequenceEqual(cuentas), String.Join(" / ", cuentas) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' Lots list: Contadores shows the counters (the lots' MP among them); Definición de listados en
+    ' pantalla the saved listings of the lots (type MatV), the romaneo's those of type RomV; the
+    ' romaneo's Maestro de líneas de partidas the animals' master.
+    <Fact>
+    Public Sub Partidas_YRomaneo_ContadoresListadosYMaestroDeLineas()
+        Using b As New Base027
+            Dim id = Lote(b, "H33K", "E", "ES339000001|M|300|20")
+            b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='MP' AND SERIE='H33'")
+            b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('MP', 'EMP1', '01', '" & Today.Year & "', 'H33', 7)")
+            b.Sql("DELETE FROM D_Listados WHERE Codigo IN ('MV33', 'RV33')")
+            b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, Orden, ISql) VALUES ('MV33', 'Lotes 33', 'MatV', 1, 'SELECT C.Id FROM {C} C'), ('RV33', 'Canales 33', 'RomV', 1, 'SELECT L.Id FROM MV_PartidasLin L')")
+            Dim vistos As New List(Of String)
+            Dim Abrir = Sub(f As Form, c As String)
+                            Dim antes = b.Dialogos.Vistos.Count
+                            Base027.Clic(Base027.Ctl(f, c))
+                            Base027.Pausa(800)
+                            vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Where(Function(x) x.Contains(" registros")).Select(Function(x) x.Substring(0, x.IndexOf(":")) & ":" & Text.RegularExpressions.Regex.Match(x, "(\d+) registros").Groups(1).Value))
+                        End Sub
+            b.Dialogos.Acciones("FMatVPartidas") =
+                Sub(lista)
+                    b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                          vistos.Add(g.Text & ":" & DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(x) x.Text = "H33")))
+                                                          g.Close()
+                                                      End Sub
+                    Base027.Clic(Base027.Ctl(lista, "ContadoresMenuItem"))
+                    Abrir(lista, "DefinirListadosPantallaMenuItem")
+                    lista.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
+            b.Dialogos.Acciones("FMatVRomaneo") =
+                Sub(r)
+                    Abrir(r, "DefinirListadosPantallaMenuItem")
+                    Abrir(r, "MaestroDeLíneasDePartidasMenuItem")
+                    r.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
+            Dim esperado = {"Contadores:True", "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='MatV'"), "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='RomV'"),
+                            "Animales de sacrificio:" & b.Valor("SELECT COUNT(*) FROM MV_PartidasLin")}
+            Assert.True(esperado.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

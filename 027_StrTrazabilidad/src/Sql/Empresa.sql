@@ -1272,6 +1272,11 @@ CREATE TABLE MV_PartidasLin (
     Tara2 float,
     Bruto1 float,
     Bruto2 float,
+    -- The audit columns the lines master (MatV.Partidas.Lineas, Maestro de líneas de partidas) reads.
+    UsuarioModifica varchar(10),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(10),
+    FechaAnulacion datetime,
     PRIMARY KEY (Id, Linea)
 );
 
