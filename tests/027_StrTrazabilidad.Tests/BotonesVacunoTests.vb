@@ -23,6 +23,12 @@ Public Class BotonesVacunoTests
         Return id
     End Function
 
+    ' The lots of these tests taken out of slaughter, so that the grading screen of later tests does
+    ' not find their animals.
+    Private Shared Sub Recoger(b As Base027)
+        b.Sql("UPDATE MV_Partidas SET Estado='D' WHERE Estado='E' AND CodTercero LIKE 'H33%'")
+    End Sub
+
     Private Shared Function Vista(f As Form) As GridView
         Return DirectCast(DirectCast(Base027.Ctl(f, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView, GridView)
     End Function
@@ -128,6 +134,7 @@ Public Class BotonesVacunoTests
             Dim dias = String.Join(",", Enumerable.Range(0, 5).Select(Function(i) Format(Today.AddDays(i), "d")))
             Assert.True({"H33A|Ganadero H33A|" & Format(Today, "d"), "H3T|Tratantes H33|H33B|H3T", dias, "H33A", "2|True", "2|True", id & "|2", id & "|2", id & "|H33A", "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("E|2", b.Valor("SELECT Estado || '|' || (SELECT COUNT(*) FROM MV_PartidasLin L WHERE L.Id=C.Id AND OrdenMatanza IS NOT NULL) FROM MV_Partidas C WHERE Id=" & id))
+            Recoger(b)
         End Using
     End Sub
 
@@ -228,6 +235,7 @@ Public Class BotonesVacunoTests
             Dim dias = String.Join(",", Enumerable.Range(0, 4).Select(Function(i) Format(Today.AddDays(-i), "d")))
             Assert.True({"H|ES333000002", "ES333000002", "H33C2", "ES333000002", "True", "True", "sólo STR", "H33C|Ganadero H33C|H3R|Recria H33|R33|AV33|Z3|Z3", dias, "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("1:300|-|- 2:310|290|733", b.Valor("SELECT GROUP_CONCAT(Linea || ':' || CAST(PesoBruto AS INTEGER) || '|' || COALESCE(CAST(PesoNeto AS INTEGER), '-') || '|' || COALESCE(Precinto3, '-'), ' ') FROM (SELECT * FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)"))
+            Recoger(b)
         End Using
     End Sub
 
@@ -244,6 +252,8 @@ Public Class BotonesVacunoTests
             b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3P', 'Ganaderos H33', 'P')")
             Dim otro = Lote(b, "H33G", "P", "ES336000001|M|0|0")
             Dim id = Lote(b, "H33D", "P", "ES334000001|M|300|20", "ES334000002|H|250|10")
+            b.Sql("UPDATE TB_TERCEROS SET COD_TIPO_DEFECTO='H3P' WHERE COD_TERCERO='H33D'")
+            b.Sql("INSERT INTO MV_Incidencias (Id, Linea, Incidencia, Descripcion) VALUES (" & id & ", 1, 'HIG', 'Hígado')")
             Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
             For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
                 b.Sql("DELETE FROM " & t & " WHERE INFORME='MVL33'")
@@ -263,6 +273,21 @@ Public Class BotonesVacunoTests
                     ElegirEnLista(b, "H3P")
                     Base027.Clic(Base027.Ctl(p, "BTteTipo"))
                     vistos.Add(Texto(p, "LTteTipo") & "|" & Texto(p, "LTteTipoNombre"))
+                    ' The third party's, the broker's and the carrier's codes from the suppliers of the
+                    ' type; the broker's type; the closing date's calendar.
+                    For Each c In {"BTercero", "BEntradorTercero", "BTteCodigo"}
+                        b.Dialogos.Acciones("FSeleccion") = Sub(x)
+                                                                DirectCast(Base027.Ctl(x, "TFiltro"), Control).Text = "H33D"
+                                                                Base027.Llamar(x, "Aceptar")
+                                                                x.DialogResult = DialogResult.OK
+                                                            End Sub
+                        Base027.Clic(Base027.Ctl(p, c))
+                    Next
+                    ElegirEnLista(b, "H3P")
+                    Base027.Clic(Base027.Ctl(p, "BEntradorTipo"))
+                    Fecha(b, Today.AddDays(3))
+                    Base027.Clic(Base027.Ctl(p, "BFechaCierre"))
+                    vistos.Add(String.Join("|", {"TTercero", "LTercero", "TEntradorTercero", "LEntradorTerceroNombre", "TTteCodigo", "LTteCodigoNombre", "LEntradorTipo", "TFechaCierre"}.Select(Function(c) Texto(p, c))))
                     Fecha(b, Today.AddDays(-1))
                     Base027.Clic(Base027.Ctl(p, "BFecha"))
                     Base027.Clic(Base027.Ctl(p, "TSB_Grabar"))
@@ -280,6 +305,14 @@ Public Class BotonesVacunoTests
                                                                End Sub
                     Base027.Clic(Base027.Ctl(p, "TSB_Editar"))
                     lv.Items(0).Selected = True
+                    b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                          vistos.Add(String.Join(",", DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text)))
+                                                          g.Close()
+                                                      End Sub
+                    Base027.Clic(Base027.Ctl(p, "TSB_Incidencias"))
+                    Clipboard.Clear()
+                    Base027.Clic(Base027.Ctl(p, "TSB_Copiar"))
+                    vistos.Add(Clipboard.GetText().Contains("ES334000002").ToString)
                     Responder(b, "2.5")
                     Base027.Clic(Base027.Ctl(p, "TSB_PrecioSeleccion"))
                     lv.Items(0).Selected = False
@@ -293,6 +326,19 @@ Public Class BotonesVacunoTests
                     DirectCast(Base027.Ctl(p, "TabC"), TabControl).SelectedTab = DirectCast(Base027.Ctl(p, "TabLiqPrevista"), TabPage)
                     Base027.Pausa()
                     Base027.Clic(Base027.Ctl(p, "BPrecios"))
+                    b.Dialogos.Acciones("FMatVPrecios") = Sub(f)
+                                                              vistos.Add(f.Text)
+                                                              f.Close()
+                                                          End Sub
+                    Base027.Clic(Base027.Ctl(p, "TSB_Precios"))
+                    ' Generar liquidación de compra: the settlement's own checks on a provisional lot.
+                    b.Dialogos.Respuesta = DialogResult.Yes
+                    b.Dialogos.Acciones("FListaMensajes") = Sub(w)
+                                                                vistos.Add(DirectCast(w, SW.FListaMensajes).TextoLineas().Trim)
+                                                                w.Close()
+                                                            End Sub
+                    Base027.Clic(Base027.Ctl(p, "TSB_LiquidarCompra"))
+                    b.Dialogos.Respuesta = DialogResult.OK
                     Dim antes = b.Dialogos.Vistos.Count
                     Base027.Clic(Base027.Ctl(p, "BImprimirLiqPrevista"))
                     Base027.Pausa(500)
@@ -302,7 +348,9 @@ Public Class BotonesVacunoTests
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(id))
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MatVFmtLiqPrevista'")
             b.ST.Core.IniciarParametros = True
-            Assert.True({"H3P|Ganaderos H33", "H3P|Ganaderos H33", "1:ES334000001,2:ES334000002", "ES334000001", "Precios de la partida " & id, "vista previa"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"H3P|Ganaderos H33", "H3P|Ganaderos H33", "H33D|Ganadero H33D|H33D|Ganadero H33D|H33D|Ganadero H33D|H3P|" & Format(Today.AddDays(3), "d"),
+                         "1:ES334000001,2:ES334000002", "ES334000001", "HIG", "True", "Precios de la partida " & id, "Precios de la partida " & id,
+                         "La partida " & id & " debe estar en definitiva para liquidarla", "vista previa"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("H3P|" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "|1|280|1", b.Valor("SELECT TipoTercero || '|' || substr(Fecha, 1, 10) || '|' || N_Animales || '|' || CAST(PesoNeto AS INTEGER) || '|' || Liquidado FROM MV_Partidas WHERE Id=" & id))
             Assert.Equal("280|2.5 ES334000002", b.Valor("SELECT GROUP_CONCAT(CAST(PesoNeto AS INTEGER) || '|' || PrecioCompra, ' ') FROM MV_PartidasLin WHERE Id=" & id) & " " & b.Valor("SELECT GROUP_CONCAT(Crotal, ',') FROM MV_PartidasLin WHERE Crotal='ES334000002' AND Id=" & otro))
         End Using
@@ -335,42 +383,57 @@ Public Class BotonesVacunoTests
         End Using
     End Sub
 
-    ' Lots list, Actual: Conformar makes the graded lot definitive, Lista de elementos lists its
-    ' animals, Anular annuls it with the reason asked (it leaves the list); Borrar is refused to all
-    ' but the system's administrator.
+    ' Lots list, Actual and Selección: Conformar makes the graded lots definitive, Lista de
+    ' elementos lists the animals of the one in focus, Anular annuls with the reason asked once
+    ' (they leave the list); Borrar is refused to all but the system's administrator.
     <Fact>
     Public Sub Partidas_ConformarListaDeElementosAnularYBorrar()
         Using b As New Base027
             Dim id = Lote(b, "H33H", "E", "ES337000001|M|300|20")
-            b.Sql("UPDATE MV_PartidasLin SET Clasificacion='R3' WHERE Id=" & id)
+            Dim id2 = Lote(b, "H33H", "E", "ES337000002|M|300|20")
+            b.Sql("UPDATE MV_PartidasLin SET Clasificacion='R3' WHERE Id IN (" & id & ", " & id2 & ")")
             b.Dialogos.Respuesta = DialogResult.Yes
             Dim vistos As New List(Of String)
+            Dim Estados = Function() b.Valor("SELECT GROUP_CONCAT(Estado || CASE WHEN FechaAnulacion IS NULL THEN '' ELSE '-anulada' END, ',') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='H33H' ORDER BY Id)")
+            Dim Borrar = Sub(lista As Form, c As String)
+                             Dim antes = b.Dialogos.Vistos.Count
+                             Base027.Clic(Base027.Ctl(lista, c))
+                             vistos.Add(String.Join(",", b.Dialogos.Vistos.Skip(antes).Select(Function(x) If(x.Contains("Sólo el administrador"), "borrar rehusado", x))))
+                         End Sub
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
                     DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33H"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
-                    Vista(lista).FocusedRowHandle = 0
+                    Dim v = Vista(lista)
+                    v.FocusedRowHandle = 0
                     Base027.Clic(Base027.Ctl(lista, "ActualConformarMenuItem"))
-                    vistos.Add(b.Valor("SELECT Estado FROM MV_Partidas WHERE Id=" & id))
+                    vistos.Add(Estados())
+                    v.SelectAll()
+                    Base027.Clic(Base027.Ctl(lista, "ConformarToolStripMenuItem"))
+                    vistos.Add(Estados())
                     b.Dialogos.Acciones("FLV") = Sub(f)
                                                      vistos.Add(String.Join(",", DirectCast(Base027.Ctl(f, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text)))
                                                      f.Close()
                                                  End Sub
-                    Vista(lista).FocusedRowHandle = 0
+                    v.FocusedRowHandle = 0
                     Base027.Clic(Base027.Ctl(lista, "ListaDeElementosToolStripMenuItem"))
-                    Dim antes = b.Dialogos.Vistos.Count
-                    Vista(lista).FocusedRowHandle = 0
-                    Base027.Clic(Base027.Ctl(lista, "BorrarToolStripMenuItem"))
-                    vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Select(Function(x) If(x.Contains("Sólo el administrador"), "borrar rehusado", x)))
+                    v.FocusedRowHandle = 0
+                    Borrar(lista, "BorrarToolStripMenuItem")
+                    v.SelectAll()
+                    Borrar(lista, "BorrarSeleccionMenuItem")
                     Responder(b, "Guia errónea")
-                    Vista(lista).FocusedRowHandle = 0
+                    v.FocusedRowHandle = 0
                     Base027.Clic(Base027.Ctl(lista, "AnularToolStripMenuItem"))
-                    vistos.Add(Vista(lista).RowCount.ToString)
+                    vistos.Add(Estados() & "|" & v.RowCount)
+                    Responder(b, "Sin guia")
+                    v.SelectAll()
+                    Base027.Clic(Base027.Ctl(lista, "AnularSeleccionMenuItem"))
+                    vistos.Add(Estados() & "|" & v.RowCount)
                     lista.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
-            Assert.True({"D", "ES337000001", "borrar rehusado", "0"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
-            Assert.Equal("Guia errónea|ADMIN", b.Valor("SELECT MotivoAnulacion || '|' || UsuarioAnulacion FROM MV_Partidas WHERE FechaAnulacion IS NOT NULL AND Id=" & id))
+            Assert.True({"D,E", "D,D", "ES337000001", "borrar rehusado", "borrar rehusado", "D-anulada,D|1", "D-anulada,D-anulada|0"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("Guia errónea|ADMIN Sin guia|ADMIN", b.Valor("SELECT GROUP_CONCAT(MotivoAnulacion || '|' || UsuarioAnulacion, ' ') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='H33H' ORDER BY Id)"))
         End Using
     End Sub
 
@@ -466,6 +529,7 @@ Public Class BotonesVacunoTests
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
             Assert.True({1, 3, 4, 5, 6, 7, 8, 0}.SequenceEqual(cuentas), String.Join(" / ", cuentas) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Recoger(b)
         End Using
     End Sub
 
@@ -508,6 +572,7 @@ Public Class BotonesVacunoTests
             Dim esperado = {"Contadores:True", "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='MatV'"), "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='RomV'"),
                             "Animales de sacrificio:" & b.Valor("SELECT COUNT(*) FROM MV_PartidasLin")}
             Assert.True(esperado.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Recoger(b)
         End Using
     End Sub
 

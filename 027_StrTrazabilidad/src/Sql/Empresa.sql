@@ -1160,7 +1160,9 @@ CREATE TABLE MV_Partidas (
     IdMatOrigen int,
     Matadero varchar(20),
     -- The lot marked settled when its expected settlement is printed (Doc.MatV.Partidas.ImprimirLiqPrevistaDX).
-    Liquidado bit
+    Liquidado bit,
+    -- The party invoiced for the lot instead of its third party, read by the settlement (Doc.MatV.Partidas.GenerarLiquidacion).
+    CodTerceroFact varchar(12)
 );
 
 CREATE TABLE MV_PartidasLin (
