@@ -244,7 +244,7 @@ Public Class BotonesVacunoTests
     ' rebuilds the animals' nets; the lines list (Rehacer lista) shows the animals, Editar opens the
     ' one chosen, Cambiar precio prices it, Mover selección moves the other to another lot (the
     ' totals follow); Precios opens the lot's prices; Imprimir liquidación prevista marks the lot
-    ' settled and previews it in MatVFmtLiqPrevista.
+    ' settled and previews it in MatVFmtLiqPrevista, then Imprimir talón prints it in MatVFmtLiqTalon.
     <Fact>
     Public Sub Partida_TipoYTransportistaElegidos_FechaPesosYLiquidacionPrevista()
         Using b As New Base027
@@ -261,8 +261,8 @@ Public Class BotonesVacunoTests
             b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('MVL33', 'Liquidacion', 'Matanza', 1, 0, 0, 1, 1, 'DX')")
             b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('MVL33', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'C.ID,C.CODTERCERO', 'MV_Partidas C', 'C.ID', 1)")
             b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('MVL33', 1, 1, 1, 'C', 'CODTERCERO', 1, 0, 0, 0)")
-            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MatVFmtLiqPrevista'")
-            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MatVFmtLiqPrevista', 'MVL33', '*', '*', '*')")
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro IN ('MatVFmtLiqPrevista', 'MatVFmtLiqTalon')")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MatVFmtLiqPrevista', 'MVL33', '*', '*', '*'), ('MatVFmtLiqTalon', 'MVL33', '*', '*', '*')")
             b.ST.Core.IniciarParametros = True
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartida") =
@@ -343,14 +343,20 @@ Public Class BotonesVacunoTests
                     Base027.Clic(Base027.Ctl(p, "BImprimirLiqPrevista"))
                     Base027.Pausa(500)
                     vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Select(Function(x) If(x.Contains("previa") OrElse x.Contains("Page 1"), "vista previa", x)))
+                    ' The lot now settled shows Imprimir talón, which prints in MatVFmtLiqTalon.
+                    Dim talon = DirectCast(Base027.Ctl(p, "BImprimirTalon"), Button)
+                    Dim trabajos = BotonesVacunoTests.Trabajos()
+                    Base027.Clic(talon)
+                    Esperar(b, trabajos + 1)
+                    vistos.Add(talon.Visible & "|" & (BotonesVacunoTests.Trabajos() - trabajos))
                     p.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(id))
-            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MatVFmtLiqPrevista'")
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro IN ('MatVFmtLiqPrevista', 'MatVFmtLiqTalon')")
             b.ST.Core.IniciarParametros = True
             Assert.True({"H3P|Ganaderos H33", "H3P|Ganaderos H33", "H33D|Ganadero H33D|H33D|Ganadero H33D|H33D|Ganadero H33D|H3P|" & Format(Today.AddDays(3), "d"),
                          "1:ES334000001,2:ES334000002", "ES334000001", "HIG", "True", "Precios de la partida " & id, "Precios de la partida " & id,
-                         "La partida " & id & " debe estar en definitiva para liquidarla", "vista previa"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+                         "La partida " & id & " debe estar en definitiva para liquidarla", "vista previa", "True|1"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("H3P|" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "|1|280|1", b.Valor("SELECT TipoTercero || '|' || substr(Fecha, 1, 10) || '|' || N_Animales || '|' || CAST(PesoNeto AS INTEGER) || '|' || Liquidado FROM MV_Partidas WHERE Id=" & id))
             Assert.Equal("280|2.5 ES334000002", b.Valor("SELECT GROUP_CONCAT(CAST(PesoNeto AS INTEGER) || '|' || PrecioCompra, ' ') FROM MV_PartidasLin WHERE Id=" & id) & " " & b.Valor("SELECT GROUP_CONCAT(Crotal, ',') FROM MV_PartidasLin WHERE Crotal='ES334000002' AND Id=" & otro))
         End Using
@@ -383,7 +389,8 @@ Public Class BotonesVacunoTests
         End Using
     End Sub
 
-    ' Lots list, Actual and Selección: Conformar makes the graded lots definitive, Lista de
+    ' Lots list, Actual and Selección: Editar registros › Cabecera edits the lot's fields, Conformar
+    ' makes the graded lots definitive, Lista de
     ' elementos lists the animals of the one in focus, Anular annuls with the reason asked once
     ' (they leave the list); Borrar is refused to all but the system's administrator.
     <Fact>
@@ -405,6 +412,13 @@ Public Class BotonesVacunoTests
                     DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33H"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Dim v = Vista(lista)
+                    b.Dialogos.Acciones("FEdRegistro") = Sub(w)
+                                                             DirectCast(Base027.Ctl(w, "_cajas"), Dictionary(Of String, Control))("Guia").Text = "G-33H"
+                                                             Base027.Clic(Base027.Ctl(w, "BAceptar"))
+                                                         End Sub
+                    v.FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(lista, "EdCabeceraMenuItem"))
+                    vistos.Add(b.Valor("SELECT GROUP_CONCAT(COALESCE(Guia, '-'), ',') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='H33H' ORDER BY Id)") & "|" & v.GetRowCellValue(0, "Guia").ToString)
                     v.FocusedRowHandle = 0
                     Base027.Clic(Base027.Ctl(lista, "ActualConformarMenuItem"))
                     vistos.Add(Estados())
@@ -432,7 +446,7 @@ Public Class BotonesVacunoTests
                     lista.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
-            Assert.True({"D,E", "D,D", "ES337000001", "borrar rehusado", "borrar rehusado", "D-anulada,D|1", "D-anulada,D-anulada|0"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"G-33H,-|G-33H", "D,E", "D,D", "ES337000001", "borrar rehusado", "borrar rehusado", "D-anulada,D|1", "D-anulada,D-anulada|0"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("Guia errónea|ADMIN Sin guia|ADMIN", b.Valor("SELECT GROUP_CONCAT(MotivoAnulacion || '|' || UsuarioAnulacion, ' ') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='H33H' ORDER BY Id)"))
         End Using
     End Sub
@@ -534,12 +548,20 @@ Public Class BotonesVacunoTests
     End Sub
 
     ' Lots list: Contadores shows the counters (the lots' MP among them); Definición de listados en
-    ' pantalla the saved listings of the lots (type MatV), the romaneo's those of type RomV; the
-    ' romaneo's Maestro de líneas de partidas the animals' master.
+    ' pantalla the saved listings of the lots (type MatV), the romaneo's those of type RomV; Varios ›
+    ' Exportar a archivo de texto the lots listed through the template asked; the romaneo's Maestro
+    ' de líneas de partidas the animals' master.
     <Fact>
     Public Sub Partidas_YRomaneo_ContadoresListadosYMaestroDeLineas()
         Using b As New Base027
             Dim id = Lote(b, "H33K", "E", "ES339000001|M|300|20")
+            b.Sql("UPDATE MV_Partidas SET Guia='GUIA-33K' WHERE Id=" & id)
+            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "mv33-" & Guid.NewGuid.ToString("N") & ".txt")
+            b.Sql("DELETE FROM ZE_EXPORT_CAB WHERE CODIGO='MV33X'") : b.Sql("DELETE FROM ZE_EXPORT_SECC WHERE CODIGO='MV33X'") : b.Sql("DELETE FROM ZE_EXPORT_OBJ WHERE CODIGO='MV33X'")
+            b.Sql("INSERT INTO ZE_EXPORT_CAB (CODIGO, NOMBRE, ARCHIVO, REEMPLAZAR) VALUES ('MV33X', 'Partidas', '" & archivo & "', '1')")
+            b.Sql("INSERT INTO ZE_EXPORT_SECC (CODIGO, SECCION, ORDEN, NOMBRE, TIPO, SALTO_LINEA, CAMPOS1, TABLAS, ORDENACION, TIPO_DATOS, SEPARADOR_CAMPOS) VALUES ('MV33X', 1, 1, 'L', 'N', '1', 'C.Guia,C.CodTercero', 'MV_Partidas C', 'C.Id', 'L', ';')")
+            b.Sql("INSERT INTO ZE_EXPORT_OBJ (CODIGO, SECCION, OBJETO, ORDEN, TIPO, VALOR) VALUES ('MV33X', 1, 1, 1, 'C', 'Guia')")
+            b.Sql("INSERT INTO ZE_EXPORT_OBJ (CODIGO, SECCION, OBJETO, ORDEN, TIPO, VALOR) VALUES ('MV33X', 1, 2, 2, 'C', 'CodTercero')")
             b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='MP' AND SERIE='H33'")
             b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('MP', 'EMP1', '01', '" & Today.Year & "', 'H33', 7)")
             b.Sql("DELETE FROM D_Listados WHERE Codigo IN ('MV33', 'RV33')")
@@ -559,6 +581,11 @@ Public Class BotonesVacunoTests
                                                       End Sub
                     Base027.Clic(Base027.Ctl(lista, "ContadoresMenuItem"))
                     Abrir(lista, "DefinirListadosPantallaMenuItem")
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33K"
+                    Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
+                    Responder(b, "MV33X")
+                    Base027.Clic(Base027.Ctl(lista, "ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem"))
+                    vistos.Add(IO.File.ReadAllText(archivo).Trim)
                     lista.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
@@ -569,7 +596,8 @@ Public Class BotonesVacunoTests
                     r.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
-            Dim esperado = {"Contadores:True", "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='MatV'"), "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='RomV'"),
+            IO.File.Delete(archivo)
+            Dim esperado = {"Contadores:True", "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='MatV'"), "GUIA-33K;H33K", "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='RomV'"),
                             "Animales de sacrificio:" & b.Valor("SELECT COUNT(*) FROM MV_PartidasLin")}
             Assert.True(esperado.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Recoger(b)

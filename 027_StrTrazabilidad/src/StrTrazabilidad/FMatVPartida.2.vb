@@ -203,12 +203,12 @@ Partial Public Class FMatVPartida
         SW.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
-    Private Sub ChLiquidado_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ChLiquidado_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ChLiquidado.CheckedChanged
         ' The payment slip button is visible only while the batch is marked as settled.
         Me.BImprimirTalon.Visible = Me.ChLiquidado.Checked
     End Sub
 
-    Private Sub BImprimirTalon_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BImprimirTalon_Click(sender As System.Object, e As System.EventArgs) Handles BImprimirTalon.Click
         If _ST.Core.Herramientas.StrInformes.MotorInformes = "DX" Or True Then
             Dim Conf As New DrameZa.ControlImpresion.ConfiguracionImpresion
             ' The slip uses the format stored in the "MatVFmtLiqTalon" configuration parameter,

@@ -68,6 +68,11 @@ Namespace StrTrazabilidad
             If IdActual() <> 0 Then StrT.Doc.MatV.Partidas.ListaElementos(IdActual())
         End Sub
 
+        ''' <summary>Editar registros › Cabecera: every field of the lot in focus, as the romaneo's Todos los campos edits a carcass.</summary>
+        Private Sub EdCabeceraMenuItem_Click(sender As Object, e As EventArgs) Handles EdCabeceraMenuItem.Click
+            If IdActual() <> 0 AndAlso New SW.FEdRegistro().EditarRegistro(_Sesion.Db, "SELECT * FROM MV_Partidas WHERE Id=" & IdActual(), "Editar registro") Then RellenaLista()
+        End Sub
+
         Private Sub TSB_Romaneo_Click(sender As Object, e As EventArgs) Handles TSB_Romaneo.Click, ActualRomaneoMenuItem.Click
             If IdActual() <> 0 Then StrT.Doc.MatV.PantallaRomaneos(MdiParent, IdActual())
         End Sub

@@ -94,7 +94,7 @@ Namespace StrTrazabilidad
         End Sub
 
         ''' <summary>Filtro actual > Exportar a archivo de texto: the lots listed through the export template asked (as the romaneo exports).</summary>
-        Private Sub GenerarArchivoDeTextoMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarArchivoDeTextoMenuItem.Click
+        Private Sub GenerarArchivoDeTextoMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarArchivoDeTextoMenuItem.Click, ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem.Click
             Dim formato As String = ""
             Dim ids = IdsLista().Select(Function(i) CInt(i).ToString).ToArray
             If ids.Length > 0 AndAlso SW.Util.StrInputBox("Formato de exportacion:", formato, False, False, "", False, False, False, False) Then
