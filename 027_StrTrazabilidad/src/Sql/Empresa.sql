@@ -5147,6 +5147,7 @@ CREATE TABLE TB_TARIFA_LIN (
 
 CREATE TABLE TB_TERCEROS (
     COD_TERCERO varchar(12) NOT NULL,
+    EMPRESA varchar(20),
     NOMBRE varchar(100),
     Usuario_Alta varchar(20),
     Fecha_Alta datetime,
@@ -5404,8 +5405,6 @@ CREATE TABLE TB_TERCEROS (
     SERIE_IVA varchar(50),
     SERIE_IVA_P varchar(50),
     ESTADO_PREDET varchar(50),
-    -- The company of the third party, which the third-party picker (Terceros.WinPantallaSeleccionarTercero) filters on.
-    EMPRESA varchar(20),
     PRIMARY KEY (COD_TERCERO)
 );
 
@@ -5988,11 +5987,11 @@ SELECT COD_TERCERO, COD_TIPO_TERCERO, NOMBRE, TIPO FROM V_CENTROS_TIPO;
 -- The suppliers and the customers as 028's third-party lookups read them (Terceros.DimeTercero):
 -- a party with a type of that kind (its own or a centre's); EMPRESA NULL = shared by every company.
 CREATE VIEW V_Proveedores AS
-SELECT T.*, NULL AS EMPRESA FROM TB_TERCEROS T
+SELECT T.* FROM TB_TERCEROS T
 WHERE T.COD_TIPO_P IS NOT NULL OR T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'P');
 
 CREATE VIEW V_Clientes AS
-SELECT T.*, NULL AS EMPRESA FROM TB_TERCEROS T
+SELECT T.* FROM TB_TERCEROS T
 WHERE T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'C');
 
 -- The owner of each deposit document (the deposit's exit lists its elements by owner): the
