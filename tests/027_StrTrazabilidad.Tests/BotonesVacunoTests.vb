@@ -604,4 +604,32 @@ Public Class BotonesVacunoTests
         End Using
     End Sub
 
+    ' Romaneo, Anular (Actual, then Selección): the carcasses leave the slaughter, their order, date
+    ' and seals undone; a graded one keeps them.
+    <Fact>
+    Public Sub Romaneo_Anular_SacaLasCanalesDeLaMatanza()
+        Using b As New Base027
+            Dim id = Lote(b, "H33L", "E", "ES330100001|M|0|0", "ES330100002|M|0|0", "ES330100003|M|300|20")
+            b.Sql("UPDATE MV_PartidasLin SET Precinto1='P1', FechaClasificacion='" & Today.ToString("yyyy-MM-dd") & "' WHERE Id=" & id & " AND Linea=3")
+            b.Sql("UPDATE MV_PartidasLin SET Precinto1='P1' WHERE Id=" & id & " AND Linea=1")
+            Dim Estado = Function() b.Valor("SELECT GROUP_CONCAT(Linea || ':' || CASE WHEN OrdenMatanza IS NULL THEN '-' ELSE 'o' END || COALESCE(Precinto1, '-'), ' ') FROM (SELECT * FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)")
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatVRomaneo") =
+                Sub(r)
+                    Dim v = Vista(r)
+                    v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetRowCellValue(i, "Linea").ToString = "1")
+                    Base027.Clic(Base027.Ctl(r, "AnularToolStripMenuItem"))
+                    vistos.Add(Estado())
+                    v.SelectAll()
+                    Base027.Clic(Base027.Ctl(r, "AnularSeleccionMenuItem"))
+                    vistos.Add(Estado())
+                    r.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
+            Recoger(b)
+            Assert.True({"1:-- 2:o- 3:oP1", "1:-- 2:-- 3:oP1"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("El animal ya está clasificado"))
+        End Using
+    End Sub
+
 End Class

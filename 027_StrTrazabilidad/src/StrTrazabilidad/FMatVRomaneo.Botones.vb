@@ -3,7 +3,7 @@ Namespace StrTrazabilidad
     ' The romaneo's buttons and menu items that the first commit joins to nothing: the list copied
     ' and closed, the RM reports over the filter, the RomV listings, the carcass in focus edited,
     ' printed, weighed again or traced, the last grading undone, the third seal of the chosen
-    ' carcasses, and the filter's pickers and calendars.
+    ' carcasses, the carcasses taken out of the slaughter, and the filter's pickers and calendars.
     Partial Public Class FMatVRomaneo
 
         Private Sub TSB_Copiar_Click(sender As Object, e As EventArgs) Handles TSB_Copiar.Click, CopiarListaMenuItem.Click
@@ -37,6 +37,16 @@ Namespace StrTrazabilidad
         Private Sub ModificarPesoBrutoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificarPesoBrutoToolStripMenuItem.Click
             Dim dr As DataRow = _StrGrid?.FilaActual()
             If dr IsNot Nothing AndAlso StrT.Doc.MatV.Partidas.PantallaModificarPeso(CInt(dr("Id")), CInt(dr("Linea"))) Then RellenaLv()
+        End Sub
+
+        ''' <summary>Anular (Actual / Selección): the carcass in focus, or those chosen, out of the slaughter (order, date and seals undone) while its lot is in slaughter and it is not graded.</summary>
+        Private Sub AnularToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnularToolStripMenuItem.Click, AnularSeleccionMenuItem.Click
+            Dim Filas As IEnumerable(Of DataRow) = If(sender Is AnularToolStripMenuItem, {_StrGrid?.FilaActual()}.Where(Function(r) r IsNot Nothing), Seleccion()?.Rows.Cast(Of DataRow))
+            If Filas Is Nothing Then Return
+            For Each r In Filas
+                StrT.Doc.MatV.Partidas.AnularCrotales(CInt(r("Id")), CInt(r("Linea")))
+            Next
+            RellenaLv()
         End Sub
 
         Private Sub VerTrazabilidadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerTrazabilidadToolStripMenuItem.Click
