@@ -348,7 +348,7 @@ Public Class BotonesVacunoTests
                     Dim trabajos = BotonesVacunoTests.Trabajos()
                     Base027.Clic(talon)
                     Esperar(b, trabajos + 1)
-                    vistos.Add(talon.Visible & "|" & (BotonesVacunoTests.Trabajos() - trabajos))
+                    vistos.Add(talon.Visible & "|" & (BotonesVacunoTests.Trabajos() > trabajos))
                     p.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(id))
@@ -356,7 +356,7 @@ Public Class BotonesVacunoTests
             b.ST.Core.IniciarParametros = True
             Assert.True({"H3P|Ganaderos H33", "H3P|Ganaderos H33", "H33D|Ganadero H33D|H33D|Ganadero H33D|H33D|Ganadero H33D|H3P|" & Format(Today.AddDays(3), "d"),
                          "1:ES334000001,2:ES334000002", "ES334000001", "HIG", "True", "Precios de la partida " & id, "Precios de la partida " & id,
-                         "La partida " & id & " debe estar en definitiva para liquidarla", "vista previa", "True|1"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+                         "La partida " & id & " debe estar en definitiva para liquidarla", "vista previa", "True|True"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("H3P|" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "|1|280|1", b.Valor("SELECT TipoTercero || '|' || substr(Fecha, 1, 10) || '|' || N_Animales || '|' || CAST(PesoNeto AS INTEGER) || '|' || Liquidado FROM MV_Partidas WHERE Id=" & id))
             Assert.Equal("280|2.5 ES334000002", b.Valor("SELECT GROUP_CONCAT(CAST(PesoNeto AS INTEGER) || '|' || PrecioCompra, ' ') FROM MV_PartidasLin WHERE Id=" & id) & " " & b.Valor("SELECT GROUP_CONCAT(Crotal, ',') FROM MV_PartidasLin WHERE Crotal='ES334000002' AND Id=" & otro))
         End Using
@@ -459,6 +459,15 @@ Public Class BotonesVacunoTests
         Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
     End Function
 
+    ' The control clicked, with " sin imprimir" when the printer has not completed at least n more
+    ' jobs (other sessions may print on the same queue meanwhile).
+    Private Shared Function Impresos(b As Base027, f As Form, control As String, n As Integer) As String
+        Dim antes = Trabajos()
+        Base027.Clic(Base027.Ctl(f, control))
+        Esperar(b, antes + n)
+        Return control & If(Trabajos() - antes >= n, "", " sin imprimir")
+    End Function
+
     Private Shared Sub Esperar(b As Base027, trabajos As Integer)
         Dim fin = Now.AddSeconds(20)
         Do While BotonesVacunoTests.Trabajos() < trabajos AndAlso Now < fin
@@ -499,28 +508,19 @@ Public Class BotonesVacunoTests
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MV_Partida_FmtImpr'")
             b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MV_Partida_FmtImpr', 'MVP33', '*', '*', '*')")
             b.ST.Core.IniciarParametros = True
-            Dim cuentas As New List(Of Integer)
-            Dim antes = Trabajos()
+            Dim impresos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
                     DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33J"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Vista(lista).FocusedRowHandle = 0
-                    Base027.Clic(Base027.Ctl(lista, "TSB_Imprimir"))
-                    Esperar(b, antes + 1)
-                    cuentas.Add(Trabajos() - antes)
+                    impresos.Add(Impresos(b, lista, "TSB_Imprimir", 1))
                     Vista(lista).SelectAll()
-                    Base027.Clic(Base027.Ctl(lista, "SeleccionImprimirMenu"))
-                    Esperar(b, antes + 3)
-                    cuentas.Add(Trabajos() - antes)
+                    impresos.Add(Impresos(b, lista, "SeleccionImprimirMenu", 2))
                     Vista(lista).FocusedRowHandle = 0
-                    Base027.Clic(Base027.Ctl(lista, "ImprimirMenuItem"))
-                    Esperar(b, antes + 4)
-                    cuentas.Add(Trabajos() - antes)
+                    impresos.Add(Impresos(b, lista, "ImprimirMenuItem", 1))
                     ElegirInforme(b, "MVP33")
-                    Base027.Clic(Base027.Ctl(lista, "InformesACStrInformesToolStripMenuItem"))
-                    Esperar(b, antes + 5)
-                    cuentas.Add(Trabajos() - antes)
+                    impresos.Add(Impresos(b, lista, "InformesACStrInformesToolStripMenuItem", 1))
                     lista.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
@@ -534,15 +534,13 @@ Public Class BotonesVacunoTests
                     Vista(r).FocusedRowHandle = 0
                     For Each c In {"TSB_Imprimir", "ImprimirMenuItem", "InformesACStrInformesToolStripMenuItem"}
                         ElegirInforme(b, "RMEM33")
-                        Base027.Clic(Base027.Ctl(r, c))
-                        Esperar(b, antes + cuentas.Last + 1)
-                        cuentas.Add(Trabajos() - antes)
+                        impresos.Add(Impresos(b, r, c, 1))
                     Next
                     Base027.Clic(Base027.Ctl(r, "TSB_Cerrar"))
-                    cuentas.Add(If(r.Visible, -1, 0))
+                    impresos.Add("cerrado " & Not r.Visible)
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
-            Assert.True({1, 3, 4, 5, 6, 7, 8, 0}.SequenceEqual(cuentas), String.Join(" / ", cuentas) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"TSB_Imprimir", "SeleccionImprimirMenu", "ImprimirMenuItem", "InformesACStrInformesToolStripMenuItem", "TSB_Imprimir", "ImprimirMenuItem", "InformesACStrInformesToolStripMenuItem", "cerrado True"}.SequenceEqual(impresos), String.Join(" / ", impresos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Recoger(b)
         End Using
     End Sub
