@@ -37,6 +37,19 @@ Public Class BotonesVacunoTests
         Return DirectCast(Base027.Ctl(f, nombre), Control).Text
     End Function
 
+    ' The master screen (FMaestro) a click opens, as its title and record count; closed and disposed,
+    ' since a master keeps its closed screen, with the filter it was opened with, for the next call.
+    Private Shared Sub Maestro(b As Base027, vistos As List(Of String), f As Form, control As String)
+        b.Dialogos.Acciones("FMaestro") = Sub(m)
+                                              Dim t = String.Join(" ", CerradorDialogos.Todos(m).Select(Function(c) c.Text))
+                                              vistos.Add(m.Text & ":" & Text.RegularExpressions.Regex.Match(t, "(\d+) registros").Groups(1).Value)
+                                              m.Close()
+                                              m.Dispose()
+                                          End Sub
+        Base027.Clic(Base027.Ctl(f, control))
+        Base027.Pausa(800)
+    End Sub
+
     ' The selection grid of a master (FGridLista) answered with the row of one code.
     Private Shared Sub ElegirEnLista(b As Base027, codigo As String)
         b.Dialogos.Acciones("FGridLista") = Sub(f)
@@ -389,8 +402,8 @@ Public Class BotonesVacunoTests
         End Using
     End Sub
 
-    ' Lots list, Actual and Selección: Editar registros › Cabecera edits the lot's fields, Conformar
-    ' makes the graded lots definitive, Lista de
+    ' Lots list, Actual and Selección: Editar registros › Cabecera edits the lot's fields, › Líneas
+    ' opens its animals' master, Conformar makes the graded lots definitive, Lista de
     ' elementos lists the animals of the one in focus, Anular annuls with the reason asked once
     ' (they leave the list); Borrar is refused to all but the system's administrator.
     <Fact>
@@ -420,6 +433,8 @@ Public Class BotonesVacunoTests
                     Base027.Clic(Base027.Ctl(lista, "EdCabeceraMenuItem"))
                     vistos.Add(b.Valor("SELECT GROUP_CONCAT(COALESCE(Guia, '-'), ',') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='H33H' ORDER BY Id)") & "|" & v.GetRowCellValue(0, "Guia").ToString)
                     v.FocusedRowHandle = 0
+                    Maestro(b, vistos, lista, "EdLineasMenuItem")
+                    v.FocusedRowHandle = 0
                     Base027.Clic(Base027.Ctl(lista, "ActualConformarMenuItem"))
                     vistos.Add(Estados())
                     v.SelectAll()
@@ -446,7 +461,7 @@ Public Class BotonesVacunoTests
                     lista.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
-            Assert.True({"G-33H,-|G-33H", "D,E", "D,D", "ES337000001", "borrar rehusado", "borrar rehusado", "D-anulada,D|1", "D-anulada,D-anulada|0"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"G-33H,-|G-33H", "Animales de sacrificio:1", "D,E", "D,D", "ES337000001", "borrar rehusado", "borrar rehusado", "D-anulada,D|1", "D-anulada,D-anulada|0"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("Guia errónea|ADMIN Sin guia|ADMIN", b.Valor("SELECT GROUP_CONCAT(MotivoAnulacion || '|' || UsuarioAnulacion, ' ') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='H33H' ORDER BY Id)"))
         End Using
     End Sub
@@ -508,19 +523,19 @@ Public Class BotonesVacunoTests
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MV_Partida_FmtImpr'")
             b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MV_Partida_FmtImpr', 'MVP33', '*', '*', '*')")
             b.ST.Core.IniciarParametros = True
-            Dim impresos As New List(Of String)
+            Dim hechos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
                     DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33J"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Vista(lista).FocusedRowHandle = 0
-                    impresos.Add(Impresos(b, lista, "TSB_Imprimir", 1))
+                    hechos.Add(Impresos(b, lista, "TSB_Imprimir", 1))
                     Vista(lista).SelectAll()
-                    impresos.Add(Impresos(b, lista, "SeleccionImprimirMenu", 2))
+                    hechos.Add(Impresos(b, lista, "SeleccionImprimirMenu", 2))
                     Vista(lista).FocusedRowHandle = 0
-                    impresos.Add(Impresos(b, lista, "ImprimirMenuItem", 1))
+                    hechos.Add(Impresos(b, lista, "ImprimirMenuItem", 1))
                     ElegirInforme(b, "MVP33")
-                    impresos.Add(Impresos(b, lista, "InformesACStrInformesToolStripMenuItem", 1))
+                    hechos.Add(Impresos(b, lista, "InformesACStrInformesToolStripMenuItem", 1))
                     lista.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
@@ -534,13 +549,13 @@ Public Class BotonesVacunoTests
                     Vista(r).FocusedRowHandle = 0
                     For Each c In {"TSB_Imprimir", "ImprimirMenuItem", "InformesACStrInformesToolStripMenuItem"}
                         ElegirInforme(b, "RMEM33")
-                        impresos.Add(Impresos(b, r, c, 1))
+                        hechos.Add(Impresos(b, r, c, 1))
                     Next
                     Base027.Clic(Base027.Ctl(r, "TSB_Cerrar"))
-                    impresos.Add("cerrado " & Not r.Visible)
+                    hechos.Add("cerrado " & Not r.Visible)
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
-            Assert.True({"TSB_Imprimir", "SeleccionImprimirMenu", "ImprimirMenuItem", "InformesACStrInformesToolStripMenuItem", "TSB_Imprimir", "ImprimirMenuItem", "InformesACStrInformesToolStripMenuItem", "cerrado True"}.SequenceEqual(impresos), String.Join(" / ", impresos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"TSB_Imprimir", "SeleccionImprimirMenu", "ImprimirMenuItem", "InformesACStrInformesToolStripMenuItem", "TSB_Imprimir", "ImprimirMenuItem", "InformesACStrInformesToolStripMenuItem", "cerrado True"}.SequenceEqual(hechos), String.Join(" / ", hechos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Recoger(b)
         End Using
     End Sub
@@ -562,15 +577,9 @@ Public Class BotonesVacunoTests
             b.Sql("INSERT INTO ZE_EXPORT_OBJ (CODIGO, SECCION, OBJETO, ORDEN, TIPO, VALOR) VALUES ('MV33X', 1, 2, 2, 'C', 'CodTercero')")
             b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='MP' AND SERIE='H33'")
             b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('MP', 'EMP1', '01', '" & Today.Year & "', 'H33', 7)")
-            b.Sql("DELETE FROM D_Listados WHERE Codigo IN ('MV33', 'RV33')")
-            b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, Orden, ISql) VALUES ('MV33', 'Lotes 33', 'MatV', 1, 'SELECT C.Id FROM {C} C'), ('RV33', 'Canales 33', 'RomV', 1, 'SELECT L.Id FROM MV_PartidasLin L')")
+            b.Sql("DELETE FROM D_Listados WHERE Codigo IN ('MV33', 'RV33', 'RV34')")
+            b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, Orden, ISql) VALUES ('MV33', 'Lotes 33', 'MatV', 1, 'SELECT C.Id FROM {C} C'), ('RV33', 'Canales 33', 'RomV', 1, 'SELECT L.Id FROM MV_PartidasLin L'), ('RV34', 'Canales 34', 'RomV', 2, 'SELECT L.Id FROM MV_PartidasLin L')")
             Dim vistos As New List(Of String)
-            Dim Abrir = Sub(f As Form, c As String)
-                            Dim antes = b.Dialogos.Vistos.Count
-                            Base027.Clic(Base027.Ctl(f, c))
-                            Base027.Pausa(800)
-                            vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Where(Function(x) x.Contains(" registros")).Select(Function(x) x.Substring(0, x.IndexOf(":")) & ":" & Text.RegularExpressions.Regex.Match(x, "(\d+) registros").Groups(1).Value))
-                        End Sub
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
                     b.Dialogos.Acciones("FGrDatos") = Sub(g)
@@ -578,7 +587,7 @@ Public Class BotonesVacunoTests
                                                           g.Close()
                                                       End Sub
                     Base027.Clic(Base027.Ctl(lista, "ContadoresMenuItem"))
-                    Abrir(lista, "DefinirListadosPantallaMenuItem")
+                    Maestro(b, vistos, lista, "DefinirListadosPantallaMenuItem")
                     DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33K"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Responder(b, "MV33X")
@@ -589,8 +598,8 @@ Public Class BotonesVacunoTests
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
             b.Dialogos.Acciones("FMatVRomaneo") =
                 Sub(r)
-                    Abrir(r, "DefinirListadosPantallaMenuItem")
-                    Abrir(r, "MaestroDeLíneasDePartidasMenuItem")
+                    Maestro(b, vistos, r, "DefinirListadosPantallaMenuItem")
+                    Maestro(b, vistos, r, "MaestroDeLíneasDePartidasMenuItem")
                     r.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))

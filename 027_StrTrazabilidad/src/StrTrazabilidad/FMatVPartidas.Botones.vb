@@ -73,6 +73,11 @@ Namespace StrTrazabilidad
             If IdActual() <> 0 AndAlso New SW.FEdRegistro().EditarRegistro(_Sesion.Db, "SELECT * FROM MV_Partidas WHERE Id=" & IdActual(), "Editar registro") Then RellenaLista()
         End Sub
 
+        ''' <summary>Editar registros › Líneas: the animals' master (the romaneo's Maestro de líneas de partidas) on the lot in focus.</summary>
+        Private Sub EdLineasMenuItem_Click(sender As Object, e As EventArgs) Handles EdLineasMenuItem.Click
+            If IdActual() <> 0 Then _ST.Core.Empresa.MatV.Partidas.Lineas.WinPantallaMaestro(MdiParent, "Id=" & IdActual())
+        End Sub
+
         Private Sub TSB_Romaneo_Click(sender As Object, e As EventArgs) Handles TSB_Romaneo.Click, ActualRomaneoMenuItem.Click
             If IdActual() <> 0 Then StrT.Doc.MatV.PantallaRomaneos(MdiParent, IdActual())
         End Sub
