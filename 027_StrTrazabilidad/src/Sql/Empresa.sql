@@ -1158,7 +1158,11 @@ CREATE TABLE MV_Partidas (
     TtePrecio float,
     TteImporte float,
     IdMatOrigen int,
-    Matadero varchar(20)
+    Matadero varchar(20),
+    -- The lot marked settled when its expected settlement is printed (Doc.MatV.Partidas.ImprimirLiqPrevistaDX).
+    Liquidado bit,
+    -- The party invoiced for the lot instead of its third party, read by the settlement (Doc.MatV.Partidas.GenerarLiquidacion).
+    CodTerceroFact varchar(12)
 );
 
 CREATE TABLE MV_PartidasLin (
@@ -1270,6 +1274,11 @@ CREATE TABLE MV_PartidasLin (
     Tara2 float,
     Bruto1 float,
     Bruto2 float,
+    -- The audit columns the lines master (MatV.Partidas.Lineas, Maestro de líneas de partidas) reads.
+    UsuarioModifica varchar(10),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(10),
+    FechaAnulacion datetime,
     PRIMARY KEY (Id, Linea)
 );
 

@@ -15,7 +15,7 @@ Partial Public Class FMatVPartida
 
 
 #Region "Menu Contextual LV"
-    Private Sub TSB_PrecioSeleccion_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TSB_PrecioSeleccion_Click(sender As System.Object, e As System.EventArgs) Handles TSB_PrecioSeleccion.Click
         Try
             ' Prices can only be changed while the batch state is "P".
             If StrT.Doc.MatV.Partidas.DimeValorCampo(z_Id, "Estado") <> "P" Then
@@ -61,7 +61,7 @@ Partial Public Class FMatVPartida
             Util.MostrarError(ex)
         End Try
     End Sub
-    Private Sub MoverAOtraPartidaMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MoverAOtraPartidaMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MoverAOtraPartidaMenuItem.Click
         Try
 
             Dim ListaMsg As New FListaMensajes
@@ -153,7 +153,7 @@ Partial Public Class FMatVPartida
         End Try
     End Sub
 
-    Private Sub BImprimirLiqPrevista_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BImprimirLiqPrevista_Click(sender As System.Object, e As System.EventArgs) Handles BImprimirLiqPrevista.Click
         Try
             ' Checking ChLiquidado also shows BImprimirTalon through CheckedChanged. The form must
             ' save successfully before anything is printed.
@@ -203,12 +203,12 @@ Partial Public Class FMatVPartida
         SW.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
-    Private Sub ChLiquidado_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ChLiquidado_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ChLiquidado.CheckedChanged
         ' The payment slip button is visible only while the batch is marked as settled.
         Me.BImprimirTalon.Visible = Me.ChLiquidado.Checked
     End Sub
 
-    Private Sub BImprimirTalon_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BImprimirTalon_Click(sender As System.Object, e As System.EventArgs) Handles BImprimirTalon.Click
         If _ST.Core.Herramientas.StrInformes.MotorInformes = "DX" Or True Then
             Dim Conf As New DrameZa.ControlImpresion.ConfiguracionImpresion
             ' The slip uses the format stored in the "MatVFmtLiqTalon" configuration parameter,
