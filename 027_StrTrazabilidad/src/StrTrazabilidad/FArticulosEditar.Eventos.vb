@@ -17,6 +17,14 @@ Namespace StrTrazabilidad
             SeleccionarUd(TUdProd)
         End Sub
 
+        Private Sub BUdExpedicion_Click(sender As Object, e As EventArgs) Handles BUdExpedicion.Click
+            SeleccionarUd(TUdExpedicion)
+        End Sub
+
+        Private Sub BArtGenerico_Click(sender As Object, e As EventArgs) Handles BArtGenerico.Click
+            StrT.Datos.Articulos.Seleccionar(TArtGenerico, False, "", "", False, "COD_ARTICULO,NOMBRE", "COD_ARTICULO,NOMBRE", "COD_ARTICULO", False)
+        End Sub
+
         Private Sub BTiposCaja_Click(sender As Object, e As EventArgs) Handles BTiposCaja.Click
             _ST.Core.Empresa.ProduccionTiposCaja.WinPantallaSeleccionar(TTiposCaja, "{Codigo},{Nombre}", "", True, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
         End Sub

@@ -36,7 +36,7 @@ Partial Public Class FArticulosLista
             If e.KeyCode = Keys.Enter Then Me.RellenaLV()
         Catch ex As Exception : End Try
     End Sub
-    Private Sub BArticulosCopiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BArticulosCopiar.Click
+    Private Sub BArticulosCopiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BArticulosCopiar.Click, CopiarListaToolStripMenuItem.Click
         _StrGrid.Copiar()
     End Sub
     Private Sub BFamiliasRehacerLista_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BFamiliasRehacerLista.Click
@@ -242,7 +242,7 @@ Partial Public Class FArticulosLista
 #End Region
 
 #Region " ==== MENU DE MANTENIMIENTO DE FAMILIAS ======================= = "
-    Private Sub BArticulosNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoArticuloMenuItem.Click, BArticulosNuevo.Click
+    Private Sub BArticulosNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoArticuloMenuItem.Click, BArticulosNuevo.Click, NuevoArticuloClasCodMenuItem.Click
         Me.NuevoArticulo()
     End Sub
 #End Region

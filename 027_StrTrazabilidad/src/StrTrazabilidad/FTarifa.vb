@@ -212,5 +212,9 @@ Public Class FTarifa
     Private Sub LCampo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LCampo.TextChanged
         LInfo.Text = ""
     End Sub
+
+    Private Sub BTarifaBase_Click(sender As Object, e As EventArgs) Handles BTarifaBase.Click
+        StrT.Datos.Tarifas.Seleccionar(TTarifaBase)
+    End Sub
 End Class
 End Namespace

@@ -40,7 +40,7 @@ Partial Public Class FTarifas
         End Try
     End Sub
 
-    Private Sub TSB_PreciosEditar_ButtonClick(sender As Object, e As EventArgs) Handles TSB_PreciosEditar.ButtonClick
+    Private Sub TSB_PreciosEditar_ButtonClick(sender As Object, e As EventArgs) Handles TSB_PreciosEditar.ButtonClick, EditarPreciosMenuItem.Click
         Try
             If _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TARIFAS_EDITAR", True) Then
                 ' Editing turns on only when the price column exists; ColocarColumnaEditar still
