@@ -40,6 +40,10 @@ Public Class FFichasCalidad
         End Try
     End Function
 
+    Private Sub TSB_RehacerLista_Click(sender As System.Object, e As System.EventArgs) Handles TSB_RehacerLista.Click
+        RellenaLV()
+    End Sub
+
     Private Sub TSB_FichaNueva_Click(sender As System.Object, e As System.EventArgs) Handles TSB_FichaNueva.Click
         '+++
         If StrT.Datos.FichasCalidad.MostrarPantallaNueva() Then

@@ -5111,6 +5111,32 @@ CREATE TABLE TB_TARIFAS (
     PRIMARY KEY (Empresa, Tarifa)
 );
 
+-- The price lines' back-up (StrT.Datos.Tarifas.Borrar empties it, VerHistorico reads it), as TB_TARIFA_LIN.
+CREATE TABLE TB_TARIFA_BAK (
+    FECHA_BAJA datetime,
+    PESO_MAYOR_A decimal(18,4),
+    Empresa varchar(20),
+    ARTICULO varchar(50),
+    Orden int,
+    UDS_MAYOR_A decimal(18,4),
+    TARIFA varchar(50),
+    FECHA_ALTA datetime,
+    DIVISA varchar(5),
+    OPERACION varchar(50),
+    Estado varchar(20),
+    Precio decimal(18,4),
+    Marca varchar(50),
+    Usuario varchar(20),
+    FECHA_CREA datetime,
+    CH_OFERTA bit,
+    PRECIO_ANT decimal(18,4),
+    incremento decimal(18,4),
+    ORDEN_IMPR int,
+    P_MARCA decimal(18,4),
+    contrato varchar(50),
+    OBS_LINEA text
+);
+
 CREATE TABLE TB_TARIFA_LIN (
     FECHA_BAJA datetime,
     PESO_MAYOR_A decimal(18,4),

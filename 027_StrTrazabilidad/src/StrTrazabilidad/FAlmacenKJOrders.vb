@@ -262,6 +262,10 @@ Public Class FAlmacenKJOrders
         _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TCodCliente, True, True, "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "", "A", Nothing)
     End Sub
 
+    Private Sub BCentro_Click(sender As System.Object, e As System.EventArgs) Handles BCentro.Click
+        _ST.Core.Empresa.Centros.WinPantallaSeleccionarCentro(TCodCentro, TCodCliente.Text, TTipoTercero.Text, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Cliente, True, False, "C.COD_CENTRO,C.COD_TIPO,C.NOMBRE,C.DIRECCION,C.POBLACION")
+    End Sub
+
     Private Sub BFechaDesde_Click(sender As Object, e As System.EventArgs) Handles BFechaDesde.Click
         sw.Util.MostrarCalendario(TFechaDesde, "")
     End Sub

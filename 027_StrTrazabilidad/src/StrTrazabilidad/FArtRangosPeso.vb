@@ -57,6 +57,16 @@ Public Class FArtRangosPeso
         End Try
     End Sub
 
+    Private Sub BArticulosImprimir_Click(sender As Object, e As EventArgs) Handles BArticulosImprimir.Click
+        Try
+            Select Case TabC.SelectedIndex
+                Case 0 : If _DS_Rangos IsNot Nothing Then Call New SW.Impresora.Lista().Imprimir_DT(_DS_Rangos.Tables(0), TabC.SelectedTab.Text)
+                Case 1 : If _DS_Lineas IsNot Nothing Then Call New SW.Impresora.Lista().Imprimir_DT(_DS_Lineas.Tables(0), TabC.SelectedTab.Text, TRango.Text)
+            End Select
+        Catch ex As Exception : SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
     Private Sub TSB_Grabar_Click(sender As Object, e As EventArgs) Handles TSB_Grabar.Click
         Grabar()
     End Sub

@@ -77,5 +77,11 @@ Public Class FMensaje
     Private Sub TSB_Cerrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Cerrar.Click
         Me.Close()
     End Sub
+    Private Sub BPara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BPara.Click
+        _ST.Seguridad.Usuario.Seleccionar(TPara, False)
+    End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        _ST.Seguridad.Usuario.Seleccionar(TCC, False)
+    End Sub
 End Class
 End Namespace

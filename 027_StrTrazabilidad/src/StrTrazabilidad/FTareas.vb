@@ -251,6 +251,22 @@ Friend Class FTareas
         _ST.Seguridad.Usuario.Seleccionar(TUsuPara)
     End Sub
 
+    Private Sub BFechaDesde_Click(sender As System.Object, e As System.EventArgs) Handles BFechaDesde.Click
+        Call SW.Util.MostrarCalendario(Me.TFechaDesde, "")
+    End Sub
+
+    Private Sub BFechaHasta_Click(sender As System.Object, e As System.EventArgs) Handles BFechaHasta.Click
+        Call SW.Util.MostrarCalendario(Me.TFechaHasta, "")
+    End Sub
+
+    Private Sub BFechaFinDesde_Click(sender As System.Object, e As System.EventArgs) Handles BFechaFinDesde.Click
+        Call SW.Util.MostrarCalendario(Me.TFechaFinDesde, "")
+    End Sub
+
+    Private Sub BFechaFinHasta_Click(sender As System.Object, e As System.EventArgs) Handles BFechaFinHasta.Click
+        Call SW.Util.MostrarCalendario(Me.TFechaFinHasta, "")
+    End Sub
+
     Private Sub CoBorradas_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles CoBorrado.SelectedIndexChanged
         RellenaLV()
     End Sub

@@ -426,6 +426,18 @@ Friend Class XF_ClasificadorArchivos
 
     End Sub
 
+    Private Sub BRutaArchivos_Click(sender As Object, e As EventArgs) Handles BRutaArchivos.Click
+        Try
+            Dim folder As New FolderBrowserDialog()
+            folder.SelectedPath = TRutaArchivos.Text
+            If folder.ShowDialog() = DialogResult.OK Then
+                TRutaArchivos.Text = folder.SelectedPath
+            End If
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
     Private Sub XF_ClasificadorArchivos_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
             ' Activated fires each time the form regains focus. The flag makes the automatic start

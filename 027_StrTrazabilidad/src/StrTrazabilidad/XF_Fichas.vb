@@ -189,6 +189,17 @@ Public Class XF_Fichas
         End Try
     End Sub
 
+    Private Sub BBI_FichaBorrar_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_FichaBorrar.ItemClick
+        Try
+            If Me.z_Ficha IsNot Nothing AndAlso Not Me.z_Ficha.EsNuevo AndAlso Me.z_Ficha.Fichas.BorrarWin(Me.z_Ficha.Ficha) Then
+                Me.z_Ficha = New ClFicha(Me.z_Ficha.Conexion, "")
+                Me.RellenaFicha()
+            End If
+        Catch ex As Exception
+            MostrarError(ex, "")
+        End Try
+    End Sub
+
     Private Sub BBI_FichaAbrir_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_FichaAbrir.ItemClick
         Try
             Dim [oF] As String = Me.z_Ficha.Fichas.WinPantallaSeleccionarCodigo("{Codigo},{Nombre}")

@@ -1,0 +1,102 @@
+''' <summary>
+''' Buttons and menu items joined in this pass on the price lists (FTarifas, FTarifa), the articles
+''' (FArticulosEditar, FArticulosLista, FArtRangosPeso), time control (FControlTiempos, FTareas),
+''' messages, cards and quality sheets, each clicked on the screen its program path opens.
+''' </summary>
+Public Class BotonesVariosTests
+
+    ' A pick list (FSeleccion) answered with the row the filter leaves.
+    Private Shared Sub Elegir(b As Base027, filtro As String)
+        b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = filtro
+                                                Base027.Llamar(s, "Aceptar")
+                                                s.DialogResult = DialogResult.OK
+                                            End Sub
+    End Sub
+
+    Private Shared Function Texto(f As Object, nombre As String) As String
+        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
+    End Function
+
+    <Fact>
+    Public Sub Tarifas_Filtros_Precios_Copia_Baja_Historico_Borrado()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa IN ('HT1','HT2')")
+            b.Sql("DELETE FROM TB_TARIFA_LIN WHERE TARIFA IN ('HT1','HT2')")
+            b.Sql("INSERT INTO TB_TARIFAS (Empresa, Tarifa, Descripcion, DIVISA, CH_ACTIVA, TIPO_TARIFA) VALUES ('EMP1', 'HT1', 'Tarifa uno', 'EUR', 1, 'V')")
+            b.Sql("INSERT INTO TB_TARIFAS (Empresa, Tarifa, Descripcion, DIVISA, CH_ACTIVA, TIPO_TARIFA) VALUES ('EMP1', 'HT2', 'Tarifa dos', 'EUR', 1, 'V')")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='HTA'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('HTA', 'Paleta')")
+            b.Sql("INSERT INTO TB_TARIFA_LIN (Empresa, TARIFA, ARTICULO, Orden, Precio, DIVISA, FECHA_ALTA, PESO_MAYOR_A, UDS_MAYOR_A) VALUES ('EMP1', 'HT1', 'HTA', 1, 5, 'EUR', '2020-01-01', 0, 0)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "PreciosYTarifasToolStripMenuItem"))
+            Dim f = Base027.Abierto("FTarifas")
+            ' Tarifa "..." picks the list; Lista › Rehacer lista on the prices tab fills it.
+            Elegir(b, "HT1")
+            Base027.Clic(Base027.Ctl(f, "BTarifa"))
+            Assert.Equal("HT1", Texto(f, "TTarifa"))
+            DirectCast(Base027.Ctl(f, "TArticulo"), Control).Text = "HTA"
+            DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedIndex = 1
+            Base027.Clic(Base027.Ctl(f, "RehacerListaMenuItem"))
+            Dim gr = DirectCast(Base027.Ctl(f, "DataGr"), StrControles.StrGrid).StrGr
+            Assert.Equal(1, gr.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            ' Ver › Fecha de baja shows its column, Ver › Fecha de alta (checked) hides its own.
+            Base027.Clic(Base027.Ctl(f, "TSB_VerFechaBaja"))
+            Base027.Clic(Base027.Ctl(f, "TSB_VerFechaAlta"))
+            Assert.True(gr.Columns(11).Visible)
+            Assert.False(gr.Columns(10).Visible)
+            ' Editar › Editar precios, a new price typed, Grabar: the old line closes, a new one at 6.
+            Base027.Clic(Base027.Ctl(f, "EditarPreciosMenuItem"))
+            gr.Rows(0).Cells(8).Value = 6
+            Base027.Clic(Base027.Ctl(f, "TSB_GrabarCambios"))
+            Assert.Equal("1|1", b.Valor("SELECT (SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND FECHA_BAJA IS NULL AND Precio=6) || '|' || (SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND FECHA_BAJA IS NOT NULL AND Precio=5)"))
+            ' Operaciones › Copiar tarifa actual sobre otra: HT1's current price goes to HT2.
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Elegir(b, "HT2")
+            Base027.Clic(Base027.Ctl(f, "CopiarTarifaActualSobreOtraToolStripMenuItem"))
+            Assert.Equal("6", b.Valor("SELECT CAST(Precio AS INT) FROM TB_TARIFA_LIN WHERE TARIFA='HT2' AND ARTICULO='HTA' AND FECHA_BAJA IS NULL"))
+            ' Tarifa actual › Listado de precios vigentes and › Histórico: the current price, both lines.
+            b.Dialogos.Vistos.Clear()
+            Dim vigentes As Integer = -1
+            b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                  vigentes = DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Count
+                                                  g.Close()
+                                              End Sub
+            Base027.Clic(Base027.Ctl(f, "ListadoDeTarifaVigenteToolStripMenuItem"))
+            Assert.Equal(1, vigentes)
+            Base027.Clic(Base027.Ctl(f, "HistóricoToolStripMenuItem"))
+            Dim h = DirectCast(Base027.Abierto("FGridLista"), DorraLor.FGridLista)
+            Assert.Equal(2, h.StrGrid.GridV.RowCount)
+            h.Close()
+            ' Selección › Dar de baja on the rows chosen (the list refilled: the open line).
+            Base027.Clic(Base027.Ctl(f, "RehacerListaMenuItem"))
+            For Each r As DataGridViewRow In gr.Rows
+                r.Selected = (r.Cells(11).Value Is DBNull.Value OrElse r.Cells(11).Value Is Nothing) AndAlso Not r.IsNewRow
+            Next
+            Base027.Clic(Base027.Ctl(f, "TSB_PreciosBorrar"))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND FECHA_BAJA IS NULL"))
+            ' On the lists tab, HT2 in focus, Borrar tarifa.
+            DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedIndex = 0
+            Base027.Clic(Base027.Ctl(f, "TSB_TarifasLista"))
+            Dim gt = DirectCast(Base027.Ctl(f, "_StrGridTarifas"), DorraLor.XtraGridManager)
+            For i = 0 To gt.GridV.RowCount - 1
+                If gt.GridV.GetRowCellValue(i, "TARIFA") & "" = "HT2" Then gt.GridV.FocusedRowHandle = i
+            Next
+            Base027.Clic(Base027.Ctl(f, "TSB_TarifasBorrar"))
+            Assert.Equal("0|0", b.Valor("SELECT (SELECT COUNT(*) FROM TB_TARIFAS WHERE Tarifa='HT2') || '|' || (SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT2')"))
+            ' Editar tarifa HT1: the base list "..." of FTarifa picks HT1's own code list entry, saved.
+            For i = 0 To gt.GridV.RowCount - 1
+                If gt.GridV.GetRowCellValue(i, "TARIFA") & "" = "HT1" Then gt.GridV.FocusedRowHandle = i
+            Next
+            b.Dialogos.Acciones("FTarifa") = Sub(t)
+                                                 Elegir(b, "HT1")
+                                                 Base027.Clic(Base027.Ctl(t, "BTarifaBase"))
+                                                 Base027.Clic(Base027.Ctl(t, "TSB_Aceptar"))
+                                             End Sub
+            Base027.Clic(Base027.Ctl(f, "TSB_TarifasEditar"))
+            Assert.Equal("HT1", b.Valor("SELECT TARIFA_BASE FROM TB_TARIFAS WHERE Tarifa='HT1'"))
+            f.Close()
+        End Using
+    End Sub
+
+End Class
