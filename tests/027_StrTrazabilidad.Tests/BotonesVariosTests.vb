@@ -14,6 +14,12 @@ Public Class BotonesVariosTests
                                             End Sub
     End Sub
 
+    ' A text prompt answered (its default kept when texto is Nothing) and accepted.
+    Private Shared Sub Responder(w As Form, texto As String)
+        If texto IsNot Nothing Then CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
+        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
+    End Sub
+
     Private Shared Function Texto(f As Object, nombre As String) As String
         Return DirectCast(Base027.Ctl(f, nombre), Control).Text
     End Function
@@ -28,6 +34,12 @@ Public Class BotonesVariosTests
             b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='HTA'")
             b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('HTA', 'Paleta')")
             b.Sql("INSERT INTO TB_TARIFA_LIN (Empresa, TARIFA, ARTICULO, Orden, Precio, DIVISA, FECHA_ALTA, PESO_MAYOR_A, UDS_MAYOR_A) VALUES ('EMP1', 'HT1', 'HTA', 1, 5, 'EUR', '2020-01-01', 0, 0)")
+            ' Article HTB priced by operation from HTA's price; a back-up line of HTA.
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='HTB'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('HTB', 'Jamon')")
+            b.Sql("INSERT INTO TB_TARIFA_LIN (Empresa, TARIFA, ARTICULO, Orden, Precio, DIVISA, FECHA_ALTA, PESO_MAYOR_A, UDS_MAYOR_A, OPERACION) VALUES ('EMP1', 'HT1', 'HTB', 1, 1, 'EUR', '2020-01-01', 0, 0, '[!HTA]')")
+            b.Sql("DELETE FROM TB_TARIFA_BAK WHERE TARIFA='HT1'")
+            b.Sql("INSERT INTO TB_TARIFA_BAK (Empresa, TARIFA, ARTICULO, Orden, Precio, DIVISA, FECHA_ALTA) VALUES ('EMP1', 'HT1', 'HTA', 1, 4, 'EUR', '2019-01-01')")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "PreciosYTarifasToolStripMenuItem"))
             Dim f = Base027.Abierto("FTarifas")
@@ -50,12 +62,20 @@ Public Class BotonesVariosTests
             gr.Rows(0).Cells(8).Value = 6
             Base027.Clic(Base027.Ctl(f, "TSB_GrabarCambios"))
             Assert.Equal("1|1", b.Valor("SELECT (SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND FECHA_BAJA IS NULL AND Precio=6) || '|' || (SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND FECHA_BAJA IS NOT NULL AND Precio=5)"))
+            ' Operaciones › Recalcular tarifas con operaciones, HT1 confirmed: HTB takes HTA's 6.
+            b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "HT1")
+            Base027.Clic(Base027.Ctl(f, "RecalcularTarifasMenuItem"))
+            Assert.Equal("6", b.Valor("SELECT CAST(Precio AS INT) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND ARTICULO='HTB' AND FECHA_BAJA IS NULL"))
+            ' Copiar lista (the prices in view) puts them on the clipboard.
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(f, "TSB_PreciosCopiar"))
+            Assert.Contains("HTA", Clipboard.GetText())
             ' Operaciones › Copiar tarifa actual sobre otra: HT1's current price goes to HT2.
             b.Dialogos.Respuesta = DialogResult.Yes
             Elegir(b, "HT2")
             Base027.Clic(Base027.Ctl(f, "CopiarTarifaActualSobreOtraToolStripMenuItem"))
             Assert.Equal("6", b.Valor("SELECT CAST(Precio AS INT) FROM TB_TARIFA_LIN WHERE TARIFA='HT2' AND ARTICULO='HTA' AND FECHA_BAJA IS NULL"))
-            ' Tarifa actual › Listado de precios vigentes and › Histórico: the current price, both lines.
+            ' Tarifa actual › Listado de precios vigentes (HTA's and HTB's) and › Histórico (HTA's two lines).
             b.Dialogos.Vistos.Clear()
             Dim vigentes As Integer = -1
             b.Dialogos.Acciones("FGrDatos") = Sub(g)
@@ -63,10 +83,16 @@ Public Class BotonesVariosTests
                                                   g.Close()
                                               End Sub
             Base027.Clic(Base027.Ctl(f, "ListadoDeTarifaVigenteToolStripMenuItem"))
-            Assert.Equal(1, vigentes)
+            Assert.Equal(2, vigentes)
             Base027.Clic(Base027.Ctl(f, "HistóricoToolStripMenuItem"))
             Dim h = DirectCast(Base027.Abierto("FGridLista"), DorraLor.FGridLista)
             Assert.Equal(2, h.StrGrid.GridV.RowCount)
+            h.Close()
+            ' › Histórico en tabla de back-up, its table name (TB_TARIFA_BAK) accepted: the back-up line.
+            b.Dialogos.Acciones("Form") = Sub(w) Responder(w, Nothing)
+            Base027.Clic(Base027.Ctl(f, "HistóricoEnTablaDeBackupToolStripMenuItem"))
+            h = DirectCast(Base027.Abierto("FGridLista"), DorraLor.FGridLista)
+            Assert.Equal(1, h.StrGrid.GridV.RowCount)
             h.Close()
             ' Selección › Dar de baja on the rows chosen (the list refilled: the open line).
             Base027.Clic(Base027.Ctl(f, "RehacerListaMenuItem"))
@@ -74,10 +100,13 @@ Public Class BotonesVariosTests
                 r.Selected = (r.Cells(11).Value Is DBNull.Value OrElse r.Cells(11).Value Is Nothing) AndAlso Not r.IsNewRow
             Next
             Base027.Clic(Base027.Ctl(f, "TSB_PreciosBorrar"))
-            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND FECHA_BAJA IS NULL"))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND ARTICULO='HTA' AND FECHA_BAJA IS NULL"))
             ' On the lists tab, HT2 in focus, Borrar tarifa.
             DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedIndex = 0
             Base027.Clic(Base027.Ctl(f, "TSB_TarifasLista"))
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(f, "TSB_TarifasCopìar"))
+            Assert.Contains("HT2", Clipboard.GetText())
             Dim gt = DirectCast(Base027.Ctl(f, "_StrGridTarifas"), DorraLor.XtraGridManager)
             For i = 0 To gt.GridV.RowCount - 1
                 If gt.GridV.GetRowCellValue(i, "TARIFA") & "" = "HT2" Then gt.GridV.FocusedRowHandle = i
@@ -95,7 +124,9 @@ Public Class BotonesVariosTests
                                              End Sub
             Base027.Clic(Base027.Ctl(f, "TSB_TarifasEditar"))
             Assert.Equal("HT1", b.Valor("SELECT TARIFA_BASE FROM TB_TARIFAS WHERE Tarifa='HT1'"))
-            f.Close()
+            ' Lista › Cerrar pantalla.
+            Base027.Clic(Base027.Ctl(f, "CerrarTarifasToolStripMenuItem"))
+            Assert.True(f.IsDisposed)
         End Using
     End Sub
 
