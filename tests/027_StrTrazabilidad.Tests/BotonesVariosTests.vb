@@ -43,11 +43,13 @@ Public Class BotonesVariosTests
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "PreciosYTarifasToolStripMenuItem"))
             Dim f = Base027.Abierto("FTarifas")
-            ' Tarifa "..." picks the list; Lista › Rehacer lista on the prices tab fills it.
+            ' Tarifa and Artículos "..." pick the filters; Lista › Rehacer lista on the prices tab fills it.
             Elegir(b, "HT1")
             Base027.Clic(Base027.Ctl(f, "BTarifa"))
             Assert.Equal("HT1", Texto(f, "TTarifa"))
-            DirectCast(Base027.Ctl(f, "TArticulo"), Control).Text = "HTA"
+            Elegir(b, "Paleta")
+            Base027.Clic(Base027.Ctl(f, "BArticulo"))
+            Assert.Equal("HTA", Texto(f, "TArticulo"))
             DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedIndex = 1
             Base027.Clic(Base027.Ctl(f, "RehacerListaMenuItem"))
             Dim gr = DirectCast(Base027.Ctl(f, "DataGr"), StrControles.StrGrid).StrGr
@@ -127,6 +129,48 @@ Public Class BotonesVariosTests
             ' Lista › Cerrar pantalla.
             Base027.Clic(Base027.Ctl(f, "CerrarTarifasToolStripMenuItem"))
             Assert.True(f.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Articulos_UdExpedicionYGenerico_CopiarLista_NuevoDesdeClasificacion_ImprimirRangos()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_Unidades WHERE Ud='HCJ'")
+            b.Sql("INSERT INTO TB_Unidades (Ud, Descripcion, ORDEN) VALUES ('HCJ', 'Caja hache', 1)")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('HAE','HAG','HAN')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('HAE', 'Chuleta', 1)")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('HAG', 'Generico hache', 1)")
+            ' The list, from FMain's Artículos.
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "ArtículosToolStripMenuItem"))
+            Dim l = Base027.Abierto("FArticulosLista")
+            ' The card: Ud expedición and Artículo genérico "..." pick them, saved on closing.
+            Dim e = b.Mostrar(New StrTrazabilidad.FArticulosEditar("HAE"))
+            Elegir(b, "Caja hache")
+            Base027.Clic(e.BUdExpedicion)
+            Elegir(b, "Generico hache")
+            Base027.Clic(e.BArtGenerico)
+            Assert.Equal("HCJ|HAG", e.TUdExpedicion.Text & "|" & e.TArtGenerico.Text)
+            Base027.Clic(e.BCerrar)
+            Assert.Equal("HCJ|HAG", b.Valor("SELECT UD_EXPED || '|' || ArtGen FROM ARTICULOS WHERE Cod_Articulo='HAE'"))
+            ' Lista › Copiar lista, and the classification tree's Nuevo artículo.
+            Base027.Clic(Base027.Ctl(l, "RehacerListaToolStripMenuItem"))
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(l, "CopiarListaToolStripMenuItem"))
+            Assert.Contains("Generico hache", Clipboard.GetText())
+            Base027.Clic(Base027.Ctl(l, "NuevoArticuloClasCodMenuItem"))
+            Dim n = DirectCast(Base027.Abierto("FArticulosEditar"), StrTrazabilidad.FArticulosEditar)
+            n.TCodigo.Text = "HAN"
+            n.TNombre.Text = "Nuevo hache"
+            Base027.Clic(n.BCerrar)
+            Assert.Equal("Nuevo hache", b.Valor("SELECT NOMBRE FROM ARTICULOS WHERE Cod_Articulo='HAN'"))
+            ' Weight ranges: Imprimir prints the ranges in view (after its preview).
+            b.Sql("DELETE FROM TB_ART_RANGOS WHERE RANGO='HR1'")
+            b.Sql("INSERT INTO TB_ART_RANGOS (RANGO, Nombre, Orden) VALUES ('HR1', 'Rango hache', 1)")
+            Dim r = b.Mostrar(New StrTrazabilidad.FArtRangosPeso)
+            b.Dialogos.Vistos.Clear()
+            Base027.Clic(Base027.Ctl(r, "BArticulosImprimir"))
+            Assert.True(b.Dialogos.Vistos.Count = 1, String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

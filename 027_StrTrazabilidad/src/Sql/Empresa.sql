@@ -137,7 +137,8 @@ CREATE TABLE ARTICULOS (
     C_Cantidad_pedido_min decimal(18,4),
     C_Cantidad_Lote decimal(18,4),
     UD_COMPRA decimal(18,4),
-    UD_EXPED decimal(18,4),
+    -- A unit code (TB_Unidades.Ud: FArticulosEditar TUdExpedicion, Doc.Edi compares it with "KG").
+    UD_EXPED varchar(12),
     MRP_PorcRoturas decimal(18,4),
     MRP_DiasConsumoStockSeg decimal(18,4),
     MRP_Rec_L varchar(50),
@@ -5605,6 +5606,8 @@ CREATE TABLE TB_Unidades (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     TECLA varchar(50),
+    -- The units picker (ModSeleccionarDatos.SeleccionarUd) lists them by ORDEN, then UD.
+    ORDEN int,
     PRIMARY KEY (Ud)
 );
 
