@@ -174,4 +174,81 @@ Public Class BotonesVariosTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ControlTiempos_Tareas_Mensajes_FiltrosYDestinatarios()
+        Using b As New Base027
+            b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL='HOP'")
+            b.Sql("INSERT INTO PERSONAL (COD_PERSONAL, Cod_Pesonal, Nombre, CH_DESHUESADOR) VALUES ('HOP', 'HOP', 'Operario hache', 1)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            ' Control de tiempos: the Operario "..." filter, the list printed.
+            Base027.Clic(Base027.Ctl(m, "ControlDeTiemposToolStripMenuItem"))
+            Dim c = Base027.Abierto("FControlTiempos")
+            Elegir(b, "Operario hache")
+            Base027.Clic(Base027.Ctl(c, "BOperario"))
+            Assert.Equal("HOP", Texto(c, "TOperario"))
+            b.Dialogos.Vistos.Clear()
+            Base027.Clic(Base027.Ctl(c, "ImprimirListaActualMenuItem"))
+            Assert.True(b.Dialogos.Vistos.Count = 1, String.Join(" / ", b.Dialogos.Vistos))
+            ' Tareas: each date "..." takes the calendar's date.
+            Base027.Clic(Base027.Ctl(m, "TareasToolStripMenuItem"))
+            Dim t = Base027.Abierto("FTareas")
+            For Each n In {"FechaDesde", "FechaHasta", "FechaFinDesde", "FechaFinHasta"}
+                b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(w) Base027.Clic(Base027.Ctl(w, "BAceptar"))
+                Base027.Clic(Base027.Ctl(t, "B" & n))
+                Assert.True(IsDate(Texto(t, "T" & n)), n & ": " & Texto(t, "T" & n))
+            Next
+            ' Mensajes › Nuevo mensaje: Para and CC "..." pick users.
+            Base027.Clic(Base027.Ctl(m, "BMensajeVer"))
+            Dim para As String = "", cc As String = ""
+            b.Dialogos.Acciones("FMensaje") = Sub(w)
+                                                  Elegir(b, "ADMIN")
+                                                  Base027.Clic(Base027.Ctl(w, "BPara"))
+                                                  Elegir(b, "ADMIN")
+                                                  Base027.Clic(Base027.Ctl(w, "Button1"))
+                                                  para = Texto(w, "TPara") : cc = Texto(w, "TCC")
+                                                  w.Close()
+                                              End Sub
+            Base027.Clic(Base027.Ctl(Base027.Abierto("FMensajes"), "TSB_NuevoMensaje"))
+            Assert.Equal("ADMIN|ADMIN", para & "|" & cc)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Fichas_Calidad_SolicitudKJ_Borrar_Rehacer_Centro()
+        Using b As New Base027
+            ' A card HF1 (Administrador › Fichas): Fichas › Borrar ficha, confirmed, deletes it and closes.
+            b.Sql("DELETE FROM UT_Fichas WHERE Ficha='HF1'")
+            b.Sql("INSERT INTO UT_Fichas (Ficha, Nombre, Tipo, Anchor) VALUES ('HF1', 'Ficha hache', 'Usuario', 5)")
+            b.Dialogos.Respuesta = DialogResult.Yes
+            b.Dialogos.Acciones("XF_Fichas") = Sub(w) DirectCast(Base027.Ctl(w, "BBI_FichaBorrar"), DevExpress.XtraBars.BarItem).PerformClick()
+            Dim ficha As New StrTrazabilidad.ClFicha(b.ST.Core.Conexion, "HF1")
+            ficha.Mostrar()
+            Assert.True("0" = b.Valor("SELECT COUNT(*) FROM UT_Fichas WHERE Ficha='HF1'"), String.Join(" / ", b.Dialogos.Vistos))
+            ' Calidad › Fichas de calidad: (F5) RehacerLista shows a sheet added after it opened.
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "FichasDeCalidadMenuItem"))
+            Dim q = Base027.Abierto("FFichasCalidad")
+            b.Sql("DELETE FROM TB_CALIDAD WHERE CODIGO='HQ1'")
+            Dim antes = DirectCast(Base027.Ctl(q, "LV"), ListView).Items.Count
+            b.Sql("INSERT INTO TB_CALIDAD (CODIGO, DESCRIPCION) VALUES ('HQ1', 'Calidad hache')")
+            Base027.Clic(Base027.Ctl(q, "TSB_RehacerLista"))
+            Assert.Equal(antes + 1, DirectCast(Base027.Ctl(q, "LV"), ListView).Items.Count)
+            ' Almacén › Solicitud KJ: the centre "..." of the customer typed.
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='HKC'")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='HKC'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('HKC', 'Cliente hache', 'C', 'A')")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO, COD_CENTRO, COD_TIPO, Nombre) VALUES ('HKC', '7', 'C', 'Centro hache')")
+            Base027.Clic(Base027.Ctl(m, "AlmacenKjSolicitud"))
+            Dim k = Base027.Abierto("FAlmacenKJOrders")
+            DirectCast(Base027.Ctl(k, "TCodCliente"), Control).Text = "HKC"
+            b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                  Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
+                                                  lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "7").Selected = True
+                                                  Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
+                                              End Sub
+            Base027.Clic(Base027.Ctl(k, "BCentro"))
+            Assert.True("7" = Texto(k, "TCodCentro"), String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class

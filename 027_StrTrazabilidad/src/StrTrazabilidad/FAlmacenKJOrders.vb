@@ -263,7 +263,7 @@ Public Class FAlmacenKJOrders
     End Sub
 
     Private Sub BCentro_Click(sender As System.Object, e As System.EventArgs) Handles BCentro.Click
-        _ST.Core.Empresa.Centros.WinPantallaSeleccionarCentro(TCodCentro, TCodCliente.Text, TTipoTercero.Text, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Cliente, True, False, "C.COD_CENTRO,C.COD_TIPO,C.NOMBRE,C.DIRECCION,C.POBLACION")
+        _ST.Core.Empresa.Centros.WinPantallaSeleccionarCentro(TCodCentro, TCodCliente.Text, TTipoTercero.Text, , True, True, "C.COD_CENTRO,C.COD_TIPO,C.NOMBRE,C.DIRECCION,C.POBLACION")
     End Sub
 
     Private Sub BFechaDesde_Click(sender As Object, e As System.EventArgs) Handles BFechaDesde.Click

@@ -191,10 +191,7 @@ Public Class XF_Fichas
 
     Private Sub BBI_FichaBorrar_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_FichaBorrar.ItemClick
         Try
-            If Me.z_Ficha IsNot Nothing AndAlso Not Me.z_Ficha.EsNuevo AndAlso Me.z_Ficha.Fichas.BorrarWin(Me.z_Ficha.Ficha) Then
-                Me.z_Ficha = New ClFicha(Me.z_Ficha.Conexion, "")
-                Me.RellenaFicha()
-            End If
+            If Me.z_Ficha IsNot Nothing AndAlso Not Me.z_Ficha.EsNuevo AndAlso Me.z_Ficha.Fichas.BorrarWin(Me.z_Ficha.Ficha) Then Me.Close()
         Catch ex As Exception
             MostrarError(ex, "")
         End Try
