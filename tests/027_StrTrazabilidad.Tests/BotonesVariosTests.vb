@@ -64,13 +64,22 @@ Public Class BotonesVariosTests
             gr.Rows(0).Cells(8).Value = 6
             Base027.Clic(Base027.Ctl(f, "TSB_GrabarCambios"))
             Assert.Equal("1|1", b.Valor("SELECT (SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND FECHA_BAJA IS NULL AND Precio=6) || '|' || (SELECT COUNT(*) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND FECHA_BAJA IS NOT NULL AND Precio=5)"))
+            ' Editar › Editar orden de impresión, Grabar: the print order of the new line.
+            Base027.Clic(Base027.Ctl(f, "EditarOrdenImprMenuItem"))
+            Dim abierta = gr.Rows.Cast(Of DataGridViewRow).First(Function(r) Not r.IsNewRow AndAlso (r.Cells(11).Value Is Nothing OrElse r.Cells(11).Value Is DBNull.Value))
+            abierta.Cells(15).Value = 3
+            Base027.Clic(Base027.Ctl(f, "TSB_GrabarCambios"))
+            Assert.Equal("3", b.Valor("SELECT ORDEN_IMPR FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND ARTICULO='HTA' AND FECHA_BAJA IS NULL"))
             ' Operaciones › Recalcular tarifas con operaciones, HT1 confirmed: HTB takes HTA's 6.
             b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "HT1")
             Base027.Clic(Base027.Ctl(f, "RecalcularTarifasMenuItem"))
             Assert.Equal("6", b.Valor("SELECT CAST(Precio AS INT) FROM TB_TARIFA_LIN WHERE TARIFA='HT1' AND ARTICULO='HTB' AND FECHA_BAJA IS NULL"))
-            ' Copiar lista (the prices in view) puts them on the clipboard.
+            ' Copiar lista (button and Lista menu, the prices in view) puts them on the clipboard.
             Clipboard.Clear()
             Base027.Clic(Base027.Ctl(f, "TSB_PreciosCopiar"))
+            Assert.Contains("HTA", Clipboard.GetText())
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(f, "CopiarListaMenuItem"))
             Assert.Contains("HTA", Clipboard.GetText())
             ' Operaciones › Copiar tarifa actual sobre otra: HT1's current price goes to HT2.
             b.Dialogos.Respuesta = DialogResult.Yes
