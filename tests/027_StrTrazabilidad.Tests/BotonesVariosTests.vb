@@ -223,7 +223,7 @@ Public Class BotonesVariosTests
     End Sub
 
     <Fact>
-    Public Sub Fichas_Calidad_SolicitudKJ_Borrar_Rehacer_Centro()
+    Public Sub Fichas_Calidad_SolicitudKJ_Clasificador_Borrar_Rehacer_Centro_Carpeta()
         Using b As New Base027
             ' A card HF1 (Administrador › Fichas): Fichas › Borrar ficha, confirmed, deletes it and closes.
             b.Sql("DELETE FROM UT_Fichas WHERE Ficha='HF1'")
@@ -257,6 +257,18 @@ Public Class BotonesVariosTests
                                               End Sub
             Base027.Clic(Base027.Ctl(k, "BCentro"))
             Assert.True("7" = Texto(k, "TCodCentro"), String.Join(" / ", b.Dialogos.Vistos))
+            ' The file classifier (FOpPesaje's Pesaje por clasificador): the folder "..." opens the
+            ' folder chooser on the folder typed and takes the one accepted.
+            Dim carpeta = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "h33clasif")).FullName
+            Dim x = b.Mostrar(New StrTrazabilidad.XF_ClasificadorArchivos(Nothing))
+            DirectCast(Base027.Ctl(x, "TRutaArchivos"), Control).Text = carpeta
+            Dim titulo As String = ""
+            b.Dialogos.Acciones("DialogForm") = Sub(w)
+                                                    titulo = w.Text
+                                                    w.AcceptButton.PerformClick()
+                                                End Sub
+            Base027.Clic(Base027.Ctl(x, "BRutaArchivos"))
+            Assert.Equal("Browse For Folder|" & carpeta, titulo & "|" & Texto(x, "TRutaArchivos"))
         End Using
     End Sub
 
