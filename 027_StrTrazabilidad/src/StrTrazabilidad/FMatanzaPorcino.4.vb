@@ -223,7 +223,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub BEditar_0_Click(sender As Object, e As EventArgs)
+    Private Sub BEditar_0_Click(sender As Object, e As EventArgs) Handles BEditar.Click
         Try
             Dim dv As DataRow = _StrGrid.FilaActual
             If Not (dv Is Nothing) Then
@@ -238,6 +238,47 @@ Partial Public Class FMatanzaPorcino
 
     Private Sub BNuevo_Click(sender As Object, e As EventArgs) Handles BNuevo.Click
         ClMatanzaPorcino.NuevoRegistro(_TablaMat)
+    End Sub
+
+    Private Sub BCerrar_Click(sender As Object, e As EventArgs) Handles BCerrar.Click
+        Close()
+    End Sub
+
+    Private Sub BCopiar_Click(sender As Object, e As EventArgs) Handles BCopiar.Click
+        _StrGrid.Copiar(False, False)
+    End Sub
+
+    Private Sub BImprimir_Click(sender As Object, e As EventArgs) Handles BImprimir.Click
+        _StrGrid.ImprimirIndicandoColumnas(, , , _PS)
+    End Sub
+
+    Private Sub BArticulo_Click(sender As Object, e As EventArgs) Handles BArticulo.Click
+        StrT.Datos.Articulos.Seleccionar(TCodArticulo, True, "", "", False, "COD_ARTICULO,NOMBRE", "COD_ARTICULO,NOMBRE", "COD_ARTICULO", False)
+    End Sub
+
+    Private Sub BTercero_Click(sender As Object, e As EventArgs) Handles BTercero.Click
+        _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TCodTercero, True, False, "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "", "A", Nothing)
+    End Sub
+
+    Private Sub BFecha_0_Click(sender As Object, e As EventArgs) Handles BFecha_0.Click
+        SW.Util.MostrarCalendario(TFecha_0, "")
+    End Sub
+
+    Private Sub BFecha_1_Click(sender As Object, e As EventArgs) Handles BFecha_1.Click
+        SW.Util.MostrarCalendario(TFecha_1, "")
+    End Sub
+
+    ' The articles of the batch in view by its supplier's change type, as MeSeleccionaActArticulos does for the selection.
+    Private Sub BActArticulos_Click(sender As Object, e As EventArgs) Handles BActArticulos.Click
+        Try
+            Dim t As String = "", p As String = "", i As String = ""
+            If Not DimeTerceroPartidaActual(t, p, i) Then Exit Sub
+            Dim TipoCambioArt As String = ConsultaValor(_Sesion.Db, "SELECT TIPO_CAMBIO_ART FROM TB_TERC_MATANZA WHERE COD_TERCERO=@p0", t) & ""
+            MsgBox(ClMatanzaPorcino.ActualizaCodigoArticulos(_TablaMat, TipoCambioArt, t, p, "") & " REGISTROS ACTUALIZADOS")
+            RellenaLV()
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+        End Try
     End Sub
 
     Private Sub LGenericosNumero_Click(sender As Object, e As EventArgs) Handles LGenericosNumero.Click

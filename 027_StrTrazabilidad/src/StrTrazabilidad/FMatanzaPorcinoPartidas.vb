@@ -219,6 +219,9 @@ Public Class FMatanzaPorcinoPartidas
     Private Sub TSB_CopiarLista_Click(sender As Object, e As EventArgs) Handles TSB_CopiarLista.Click
         SW.Form.Control.LV.Copiar(Me.LV, True, False)
     End Sub
+    Private Sub TSB_Imprimir_Click(sender As Object, e As EventArgs) Handles TSB_Imprimir.Click
+        SW.Form.Control.LV.Imprimir(Me.LV, "Partidas", "", "", Nothing)
+    End Sub
     Private Sub EditarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarToolStripMenuItem.Click
         Try
             Dim Tercero As String

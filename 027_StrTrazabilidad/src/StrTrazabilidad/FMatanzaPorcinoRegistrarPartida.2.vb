@@ -21,6 +21,8 @@ Partial Public Class FMatanzaPorcinoRegistrarPartida
     Private Sub FMatanzaPorcinoRegistrarPartida_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             KeyPreview = True
+            _ClEvTTte = New CalriRia.__Core.__Empresa.__Terceros.__EventosTercero(_ST.Core)
+            _ClEvTTte.AsignarEventos(True, "P", BTteTipo, LTteTipo, BTteCodigo, TTteCodigo, BTteCentro, TTteCentro, Nothing, LTteTipoNombre, LTteCodigoNombre, LTteCentroNombre, Nothing, Nothing, Nothing)
             CoTipoCompra.Items.AddRange({"VIVO", "CANAL"})
             TFecha.Text = Format(If(z_Proveedor = "", _ST.Core.Fecha, z_Fecha), "d")
             If z_Proveedor = "" Then Return
@@ -48,6 +50,29 @@ Partial Public Class FMatanzaPorcinoRegistrarPartida
 
     Private Sub TSB_Cancelar_Click(sender As Object, e As EventArgs) Handles TSB_Cancelar.Click
         Close()
+    End Sub
+
+    Private Sub BFecha_Click(sender As Object, e As EventArgs) Handles BFecha.Click
+        SW.Util.MostrarCalendario(TFecha, "")
+    End Sub
+
+    Private Sub BProveedor_Click(sender As Object, e As EventArgs) Handles BProveedor.Click
+        _ST.Core.Empresa.Terceros.WinPantallaSeleccionarTercero(TTercero, True, False, "COD_TERCERO,NOMBRE,OTRO_NOMBRE,TELEFONO1,NIF,DIRECCION,POBLACION", "", "A", Nothing)
+    End Sub
+
+    Private Sub BTipoMat_Click(sender As Object, e As EventArgs) Handles BTipoMat.Click
+        _Sesion.Matanza.Tipos.WinPantallaSeleccionar(TTipoMat, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+    End Sub
+
+    ' The planning line in the format of TST_FormatoImpresion (the first commit's Planificacion.Imprimir).
+    Private Sub ImprimirMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirMenuItem.Click, VistaPreviaMenuItem.Click
+        If Not IsDate(TFecha.Text) Then MsgBox("FECHA INCORRECTA") : Return
+        ClMatanzaPorcino.Planificacion.Imprimir(TTercero.Text.Trim, CDate(TFecha.Text).Date, SL.__DB.__A_Integer(TLinea.Text), TST_FormatoImpresion.Text, sender Is VistaPreviaMenuItem, _PSetting)
+    End Sub
+
+    Private Sub ImpresoraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImpresoraToolStripMenuItem.Click
+        If _PSetting Is Nothing Then _PSetting = New Printing.PrinterSettings
+        SW.Impresora.Mostrar(_PSetting)
     End Sub
 
     ' Saves the line: the supplier must exist and the date be valid; a new line takes the next

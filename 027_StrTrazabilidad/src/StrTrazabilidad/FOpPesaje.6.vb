@@ -257,7 +257,7 @@ Salir:
         _ST.Core.Empresa.Produccion.SeriesProd.WinPantallaSeleccionar(TSeriePr)
     End Sub
 
-    Private Sub LTotalKg_Click(sender As Object, e As EventArgs) Handles LTotalKg.Click
+    Private Sub LTotalKg_Click(sender As Object, e As EventArgs) Handles LTotalKg.Click, EtiquetaTotalesMenuItem.Click
         Try
             Dim EtiTotalTodo As String = _ST.Core.ParametroConfiguracion("EtiTotalTodo")
             ' When the EtiTotalTodo setting is empty, the total label falls back to the item's
@@ -474,7 +474,7 @@ Salir:
         End Try
     End Function
 
-    Private Sub CambiarParteMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarParteMenuItem.Click
+    Private Sub CambiarParteMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarParteMenuItem.Click, BCambiarParte.Click
         PreguntarParte(False)
     End Sub
 
@@ -529,12 +529,32 @@ Salir:
         LClienteNombre.Text = _ST.Core.Empresa.Terceros.DimeNombre(LCliente.Text)
     End Sub
 
-    Private Sub LMarca_Click(sender As Object, e As EventArgs) Handles LMarca.Click
+    Private Sub LMarca_Click(sender As Object, e As EventArgs) Handles LMarca.Click, BMarca.Click, CambiarMarcaToolStripMenuItem.Click
         _ST.Core.Empresa.Marcas.WinPantallaSeleccionar(TMarca)
     End Sub
 
     Private Sub CambiarFechaMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarFechaMenuItem.Click
         SeleccionarFecha()
+    End Sub
+
+    Private Sub BLote_Click(sender As Object, e As EventArgs) Handles BLote.Click, CambiarLoteToolStripMenuItem.Click
+        SeleccionarLote()
+    End Sub
+
+    ' The slaughter date of the weighings (the origin data's), as SeleccionarFecha does for the date.
+    Private Sub BFechaMatanza_Click(sender As Object, e As EventArgs) Handles BFechaMatanza.Click, CambiarFechaMatanzaMenuItem.Click
+        Dim F As String = FechaSacrificio
+        If SW.Util.MostrarCalendario(F) Then
+            FechaSacrificio = F
+            TFechaMatanza.Text = F
+        End If
+    End Sub
+
+    ' The article picker of F5 in TCodArticulo.
+    Private Sub BCodArticulo_Click(sender As Object, e As EventArgs) Handles BCodArticulo.Click
+        Dim itemseleccionado As String = _Sesion.Db.WPantalla_Seleccion("COD_ARTICULO,NOMBRE", "ARTICULOS", "FECHA_BLOQUEO IS NULL", "", "NOMBRE", "COD_ARTICULO,NOMBRE",
+                                                                        TCodArticulo.Text, "SELECCIONE ARTICULO", False, 1, "~", ";", 0, 0, 2000, False)
+        If itemseleccionado <> "" Then CambiarCodArticulo(itemseleccionado)
     End Sub
 
     Private Sub BTactil_Click(sender As Object, e As EventArgs)

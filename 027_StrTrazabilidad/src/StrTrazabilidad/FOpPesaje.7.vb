@@ -288,7 +288,7 @@ Partial Friend Class FOpPesaje
 
 
 
-    Private Sub PesajePorNLineaParteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PesajePorNLineaParteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PesajePorNLíneaParteMenuItem.Click
         Try
             If Parte = "" Then
                 MsgBox("Seleccione antes el parte")
@@ -533,7 +533,7 @@ Partial Friend Class FOpPesaje
 
     End Sub
 
-    Private Sub BFinRecepcion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BFinRecepcion.Click
+    Private Sub BFinRecepcion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BFinRecepcion.Click, FinalizarRecepcionMenuItem.Click
         Try
             Me.FinalizarRecepcion()
         Catch ex As Exception
@@ -608,7 +608,7 @@ Partial Friend Class FOpPesaje
         RellenaResumen()
     End Sub
 
-    Private Sub BBorrarPesada_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBorrarPesada.Click
+    Private Sub BBorrarPesada_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBorrarPesada.Click, BorrarPesadaMenuItem.Click
 
         Try
             If _strGridDetalle IsNot Nothing Then

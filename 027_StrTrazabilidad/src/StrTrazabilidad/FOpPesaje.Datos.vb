@@ -311,7 +311,7 @@ Namespace StrTrazabilidad
             _ST.Core.Empresa.Docs.AlbV.SacarEtiquetaCliente(_CodPedidoVenta)
         End Sub
 
-        Private Sub BCerrar_Click(sender As Object, e As EventArgs)
+        Private Sub BCerrar_Click(sender As Object, e As EventArgs) Handles CerrarMenuItem.Click
             Close()
         End Sub
 
