@@ -527,6 +527,11 @@ Partial Public Class frmContrato
 
     End Function
 
+    ' Cancelling the line's changes shows it again as it is saved.
+    Private Sub BCancelarLinea_Click(sender As Object, e As EventArgs) Handles BCancelarLinea.Click
+        RellenaLinea()
+    End Sub
+
     Private Sub BGrabarLinea_Click(sender As Object, e As EventArgs) Handles BGrabarLinea.Click
         GrabarLinea()
     End Sub

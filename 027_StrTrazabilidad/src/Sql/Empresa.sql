@@ -4355,8 +4355,9 @@ CREATE TABLE TB_MATANZA_CAMBIO_EVDEBEX (
 );
 
 CREATE TABLE TB_MATANZA_CAMBIO_LIN (
-    Desde datetime,
-    Hasta datetime,
+    -- The net weight band (kg) of the line, as ClMatanzaPorcino.ActualizaCodigoArticulos reads it.
+    Desde decimal(18,4),
+    Hasta decimal(18,4),
     ART_ORIGEN varchar(50),
     ART_MACHO varchar(50),
     ART_HEMBRA varchar(50),
@@ -5395,6 +5396,8 @@ CREATE TABLE TB_TERCEROS (
     SERIE_IVA varchar(50),
     SERIE_IVA_P varchar(50),
     ESTADO_PREDET varchar(50),
+    -- The company of a third party (NULL: every company), which 028's third-party picker filters on.
+    EMPRESA varchar(20),
     PRIMARY KEY (COD_TERCERO)
 );
 

@@ -541,6 +541,33 @@ Salir:
         SeleccionarLote()
     End Sub
 
+    Private Sub RepetirUltimaEtiquetaMenuItem_Click(sender As Object, e As EventArgs) Handles RepetirUltimaEtiquetaMenuItem.Click
+        If _UltimoId <> "" Then
+            Elemento.SH_RepetirEtiqueta(_UltimoId, "", True)
+        Else
+            MsgBox("No hay última pesada")
+        End If
+    End Sub
+
+    ' The detail tab lists the weighings of this workstation (refilled when it is selected).
+    Private Sub MostrarListaDePesadasMenuItem_Click(sender As Object, e As EventArgs) Handles MostrarListaDePesadasMenuItem.Click
+        XtraTabC.SelectedTabPage = XtraTabPageDetalle
+    End Sub
+
+    ' The family that filters the articles (_Familia), as GrupoArticulosMenuItem does for the group.
+    Private Sub SeleccionarFamiliaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionarFamiliaToolStripMenuItem.Click
+        Dim s As String = _ST.Core.Empresa.Familias.WinPantallaSeleccionar()
+        If s <> "" Then
+            _Familia = s
+            RellenaArticulos()
+        End If
+    End Sub
+
+    ' The cutting whose articles are listed (TDespiece).
+    Private Sub BDespiece_Click(sender As Object, e As EventArgs) Handles BDespiece.Click, SeleccionarDespieceMenuItem.Click
+        If StrT.Datos.Produccion.SeleccionarDespiece(TDespiece, False) <> "" Then RellenaArticulos()
+    End Sub
+
     ' The slaughter date of the weighings (the origin data's), as SeleccionarFecha does for the date.
     Private Sub BFechaMatanza_Click(sender As Object, e As EventArgs) Handles BFechaMatanza.Click, CambiarFechaMatanzaMenuItem.Click
         Dim F As String = FechaSacrificio

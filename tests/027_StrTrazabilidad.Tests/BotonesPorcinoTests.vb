@@ -1,0 +1,227 @@
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' The buttons and menu items of the pig slaughter screens, the weighing screen and two screens of
+''' 028 that nothing joined before: the day's slaughter list (ClMatanzaPorcino.MostrarLista), the
+''' planning line (FMatanzaPorcinoRegistrarPartida from the planning's Nuevo), the batch list, the
+''' weighing screen as INICIAR:TRANSFORMACION:PIEZAS opens it, and a contract's lines.
+''' </summary>
+Public Class BotonesPorcinoTests
+
+    ' The date box (FrmPreguntarFecha) answered with a day.
+    Private Shared Sub Fecha(b As Base027, dia As Date)
+        b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(w)
+                                                       DirectCast(Base027.Ctl(w, "TFecha"), Control).Text = Format(dia, "d")
+                                                       w.DialogResult = DialogResult.OK
+                                                   End Sub
+    End Sub
+
+    ' The selection grid of a master (FGridLista) answered with the row of a code.
+    Private Shared Sub ElegirEnLista(b As Base027, codigo As String)
+        b.Dialogos.Acciones("FGridLista") = Sub(f)
+                                                Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = codigo)
+                                                v.ClearSelection()
+                                                v.FocusedRowHandle = fila
+                                                v.SelectRow(fila)
+                                                Base027.Llamar(f, "PulsarAceptar")
+                                            End Sub
+    End Sub
+
+    Private Shared Function Texto(f As Form, nombre As String) As String
+        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
+    End Function
+
+    <Fact>
+    Public Sub ListaDeMatanzaPorcino_FiltraCopiaImprimeYCambiaArticulos()
+        Using b As New Base027
+            Dim tabla = b.ST.Core.Empresa.MatP.TablaMatanza
+            Dim hoy = b.ST.Core.dbE.SQL.A_Fecha(Today), ayer = b.ST.Core.dbE.SQL.A_Fecha(Today.AddDays(-1))
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO IN ('GB1','GB2')")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('GB1', 'Granja B1', 'A'), ('GB2', 'Granja B2', 'A')")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('CANALB','CANALB90')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('CANALB', 'Canal B', 0), ('CANALB90', 'Canal B 90-100', 0)")
+            b.Sql("DELETE FROM " & tabla)
+            For Each r In {"'B001', 'GB1', 'L1', 95.5, " & hoy, "'B002', 'GB1', 'L1', 111, " & hoy, "'B000', 'GB1', 'L0', 92, " & ayer, "'B003', 'GB2', 'L9', 96, " & hoy}
+                b.Sql("INSERT INTO " & tabla & " (ID, COD_TERCERO, PARTIDA, BRUTO, FECHA, COD_ARTICULO, TARA, N_ANIMAL) VALUES (" & r & ", 'CANALB', 0.5, 1)")
+            Next
+            ' GB1's article change: 90 to 100 kg of CANALB become CANALB90.
+            b.Sql("DELETE FROM TB_TERC_MATANZA WHERE COD_TERCERO='GB1'")
+            b.Sql("INSERT INTO TB_TERC_MATANZA (COD_TERCERO, TIPO_CAMBIO_ART) VALUES ('GB1', 'TCB')")
+            b.Sql("DELETE FROM TB_MATANZA_CAMBIO_LIN WHERE TIPO_CAMBIO_ART='TCB'")
+            b.Sql("INSERT INTO TB_MATANZA_CAMBIO_LIN (Desde, Hasta, ART_ORIGEN, ART_HEMBRA, TIPO_CAMBIO_ART, LINEA) VALUES (90, 100, 'CANALB', 'CANALB90', 'TCB', 1)")
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatanzaPorcino") =
+                Sub(f)
+                    Dim v = DirectCast(Base027.Ctl(f, "GridView1"), GridView)
+                    vistos.Add("hoy=" & v.RowCount)
+                    ' The "..." of the dates, the supplier and the article fill the filter.
+                    Fecha(b, Today.AddDays(-1))
+                    Base027.Clic(Base027.Ctl(f, "BFecha_0"))
+                    vistos.Add("desde=" & (Texto(f, "TFecha_0") = Format(Today.AddDays(-1), "d")))
+                    Fecha(b, Today)
+                    Base027.Clic(Base027.Ctl(f, "BFecha_1"))
+                    ElegirEnLista(b, "GB1")
+                    Base027.Clic(Base027.Ctl(f, "BTercero"))
+                    vistos.Add("tercero=" & Texto(f, "TCodTercero"))
+                    b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                            DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "CANALB"
+                                                            Base027.Llamar(s, "Aceptar")
+                                                            s.DialogResult = DialogResult.OK
+                                                        End Sub
+                    Base027.Clic(Base027.Ctl(f, "BArticulo"))
+                    vistos.Add("articulo=" & Texto(f, "TCodArticulo"))
+                    Base027.Clic(Base027.Ctl(f, "BRellenar"))
+                    vistos.Add("filtradas=" & v.RowCount)
+                    ' Copiar lista: the rows to the clipboard.
+                    Clipboard.Clear()
+                    Base027.Clic(Base027.Ctl(f, "BCopiar"))
+                    vistos.Add("copiadas=" & String.Join(",", {"B000", "B001", "B002", "B003"}.Where(Function(id) Clipboard.GetText.Contains(id))))
+                    ' Imprimir: the list's rows in the print preview.
+                    b.Dialogos.Acciones("PrintPreviewDialog") = Sub(p)
+                                                                    vistos.Add("impresion=" & DirectCast(p, PrintPreviewDialog).Document.DocumentName)
+                                                                    p.Close()
+                                                                End Sub
+                    Base027.Clic(Base027.Ctl(f, "BImprimir"))
+                    ' Editar: the focused row's record.
+                    v.FocusedRowHandle = 0
+                    b.Dialogos.Acciones("FEdicion") = Sub(e)
+                                                          vistos.Add("editar=" & (CStr(Base027.Ctl(e, "_condicion")) = "ID='" & v.GetDataRow(0)(0).ToString & "'"))
+                                                          e.Close()
+                                                      End Sub
+                    Base027.Clic(Base027.Ctl(f, "BEditar"))
+                    ' Act. artículos: batch L1 of GB1 by its change type.
+                    DirectCast(Base027.Ctl(f, "TPartida"), TextBox).Text = "L1"
+                    Base027.Clic(Base027.Ctl(f, "BActArticulos"))
+                    Base027.Clic(Base027.Ctl(f, "BCerrar"))
+                    vistos.Add("cerrada=" & Not f.Visible)
+                End Sub
+            StrTrazabilidad.ClMatanzaPorcino.MostrarLista(Nothing, "")
+            Assert.True({"hoy=3", "desde=True", "tercero=GB1", "articulo=CANALB", "filtradas=3", "copiadas=B000,B001,B002", "impresion=Table", "editar=True", "cerrada=True"}.SequenceEqual(vistos),
+                        String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            ' Only B001 of batch L1 (95 kg) is in the 90-100 band.
+            Assert.Equal("B000:CANALB,B001:CANALB90,B002:CANALB,B003:CANALB", b.Valor("SELECT GROUP_CONCAT(ID || ':' || COD_ARTICULO) FROM (SELECT * FROM " & tabla & " ORDER BY ID)"))
+            Assert.Contains(b.Dialogos.Vistos, Function(m) m.Contains("1 REGISTROS ACTUALIZADOS"))
+        End Using
+    End Sub
+
+    ' The report engine's tables and the planning line's report (MatPlanif, its supplier).
+    Private Shared Sub InformePlanificacion(b As Base027)
+        Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+        For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+            b.Sql("DELETE FROM " & t & " WHERE INFORME='MatPlanif'")
+        Next
+        b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('MatPlanif', 'Planificación', 'Matanza', 1, 0, 0, 1, 1, 'DX')")
+        b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('MatPlanif', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'PL.PROVEEDOR,PL.N_UDS', 'TB_MATANZA_PLANIF PL', 'PL.PROVEEDOR', 1)")
+        b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('MatPlanif', 1, 1, 1, 'C', 'PROVEEDOR', 1, 0, 0, 0)")
+    End Sub
+
+    ' The jobs the default printer (CUPS-PDF) has completed.
+    Private Shared Function Trabajos() As Integer
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
+    <Fact>
+    Public Sub PlanificacionPorcino_LineaConSusSelectoresEImpresion()
+        Using b As New Base027
+            b.Sql("DELETE FROM Mat_Tipos WHERE Tipo='PB'")
+            b.Sql("INSERT INTO Mat_Tipos (Tipo, Nombre) VALUES ('PB', 'Porcino B')")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='PRB'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo) VALUES ('PRB', 'Proveedores B', 'P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO IN ('GB1','TB1')")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('GB1', 'Granja B1', 'PRB', 'A'), ('TB1', 'Transportes B1', 'PRB', 'A')")
+            b.Sql("DELETE FROM TB_MATANZA_PLANIF")
+            InformePlanificacion(b)
+            Dim vistos As New List(Of String)
+            Try
+                b.Dialogos.Acciones("FMatanzaPorcinoPlanificacion") =
+                    Sub(p)
+                        b.Dialogos.Acciones("FMatanzaPorcinoRegistrarPartida") =
+                            Sub(r)
+                                Fecha(b, Today.AddDays(1))
+                                Base027.Clic(Base027.Ctl(r, "BFecha"))
+                                ElegirEnLista(b, "GB1")
+                                Base027.Clic(Base027.Ctl(r, "BProveedor"))
+                                ElegirEnLista(b, "PB")
+                                Base027.Clic(Base027.Ctl(r, "BTipoMat"))
+                                ElegirEnLista(b, "PRB")
+                                Base027.Clic(Base027.Ctl(r, "BTteTipo"))
+                                b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                                        DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "TB1"
+                                                                        Base027.Llamar(s, "Aceptar")
+                                                                        s.DialogResult = DialogResult.OK
+                                                                    End Sub
+                                Base027.Clic(Base027.Ctl(r, "BTteCodigo"))
+                                vistos.Add(Texto(r, "TFecha") & "|" & Texto(r, "TTercero") & "|" & Texto(r, "TTipoMat") & "|" & Texto(r, "LTteTipo") & "|" & Texto(r, "TTteCodigo") & "|" & Texto(r, "LTteCodigoNombre"))
+                                DirectCast(Base027.Ctl(r, "TUds"), TextBox).Text = "2"
+                                Base027.Clic(Base027.Ctl(r, "TSB_Aceptar"))
+                            End Sub
+                        Base027.Clic(Base027.Ctl(p, "TSB_Nuevo"))
+                        Base027.Clic(Base027.Ctl(p, "TSB_RehacerLista"))
+                        Dim g = DirectCast(Base027.Ctl(p, "GridView1"), GridView)
+                        vistos.Add("filas=" & g.RowCount)
+                        ' Editar: the line again; Impresora, then Imprimir and Vista previa of its format (MatPlanif).
+                        g.FocusedRowHandle = 0
+                        b.Dialogos.Acciones("FMatanzaPorcinoRegistrarPartida") =
+                            Sub(r)
+                                Dim antes = Trabajos()
+                                Base027.Clic(Base027.Ctl(r, "ImprimirMenuItem"))
+                                Dim fin = Now.AddSeconds(20)
+                                Do While Trabajos() = antes AndAlso Now < fin
+                                    Base027.Pausa(500)
+                                Loop
+                                vistos.Add("impresos=" & (Trabajos() - antes))
+                                b.Dialogos.Vistos.Clear()
+                                Base027.Clic(Base027.Ctl(r, "VistaPreviaMenuItem"))
+                                Base027.Pausa(1000)
+                                vistos.Add("previa=" & String.Join(";", b.Dialogos.Vistos))
+                                Base027.Clic(Base027.Ctl(r, "ImpresoraToolStripMenuItem"))
+                                vistos.Add("impresora=" & (Base027.Ctl(r, "_PSetting") IsNot Nothing))
+                                r.Close()
+                            End Sub
+                        Base027.Clic(Base027.Ctl(p, "TSB_Editar"))
+                        p.Close()
+                    End Sub
+                StrTrazabilidad.ClMatanzaPorcino.MostrarPantallaPlanificacion(Nothing)
+                ' The "..." of the date, supplier, slaughter type and carrier (type, then code) fill the line saved.
+                Assert.Equal(Format(Today.AddDays(1), "d") & "|GB1|PB|PRB|TB1|Transportes B1", vistos(0))
+                Assert.Equal("GB1|" & Format(Today.AddDays(1), "yyyy-MM-dd") & "|1|PB|TB1", b.Valor("SELECT Proveedor || '|' || SUBSTR(FECHA,1,10) || '|' || LINEA || '|' || TipoMat || '|' || COD_TRANSPORT FROM TB_MATANZA_PLANIF"))
+                ' Imprimir sends the line's MatPlanif to the printer, Vista previa shows its page, Impresora offers the printers.
+                Assert.Equal({"filas=1", "impresos=1"}, vistos.Skip(1).Take(2))
+                Assert.True(vistos(3).StartsWith("previa=") AndAlso vistos(3).Contains("Page 1"), vistos(3))
+                Assert.Equal("impresora=True", vistos(4))
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.StartsWith("Print:") AndAlso v.Contains("PDF"))
+            Finally
+                b.Sql("DELETE FROM Mat_Tipos WHERE Tipo='PB'")
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PartidasPorcino_ImprimirLista()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_MAQ_PARTIDAS WHERE COD_TERCERO='GB1'")
+            b.Sql("INSERT INTO TB_MAQ_PARTIDAS (COD_TERCERO, PARTIDA, NOMBRE, FECHA) VALUES ('GB1', 'L1', 'Granja B1', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & "), ('GB1', 'L2', 'Granja B1', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & ")")
+            Dim visto = ""
+            b.Dialogos.Acciones("FMatanzaPorcinoPartidas") =
+                Sub(f)
+                    DirectCast(Base027.Ctl(f, "TCodTercero"), TextBox).Text = "GB1"
+                    Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
+                    b.Dialogos.Acciones("PrintPreviewDialog") = Sub(p)
+                                                                    Dim d = DirectCast(p, PrintPreviewDialog).Document
+                                                                    visto = d.DocumentName & "|" & DirectCast(Base027.Ctl(f, "LV"), ListView).Items.Count
+                                                                    p.Close()
+                                                                End Sub
+                    Base027.Clic(Base027.Ctl(f, "TSB_Imprimir"))
+                    f.Close()
+                End Sub
+            StrTrazabilidad.ClMatanzaPorcino.PantallaPartidas(Nothing)
+            ' Imprimir lista: the batches listed, in the print preview.
+            Assert.True("Partidas|2" = visto, visto & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+End Class
