@@ -28,6 +28,15 @@ Public Class BotonesPorcinoTests
                                             End Sub
     End Sub
 
+    ' A selection list (FSeleccion) answered with what its filter finds.
+    Private Shared Sub ElegirFiltrando(b As Base027, filtro As String)
+        b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = filtro
+                                                Base027.Llamar(s, "Aceptar")
+                                                s.DialogResult = DialogResult.OK
+                                            End Sub
+    End Sub
+
     Private Shared Function Texto(f As Form, nombre As String) As String
         Return DirectCast(Base027.Ctl(f, nombre), Control).Text
     End Function
@@ -64,11 +73,7 @@ Public Class BotonesPorcinoTests
                     ElegirEnLista(b, "GB1")
                     Base027.Clic(Base027.Ctl(f, "BTercero"))
                     vistos.Add("tercero=" & Texto(f, "TCodTercero"))
-                    b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                            DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "CANALB"
-                                                            Base027.Llamar(s, "Aceptar")
-                                                            s.DialogResult = DialogResult.OK
-                                                        End Sub
+                    ElegirFiltrando(b, "CANALB")
                     Base027.Clic(Base027.Ctl(f, "BArticulo"))
                     vistos.Add("articulo=" & Texto(f, "TCodArticulo"))
                     Base027.Clic(Base027.Ctl(f, "BRellenar"))
@@ -149,11 +154,7 @@ Public Class BotonesPorcinoTests
                                 Base027.Clic(Base027.Ctl(r, "BTipoMat"))
                                 ElegirEnLista(b, "PRB")
                                 Base027.Clic(Base027.Ctl(r, "BTteTipo"))
-                                b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                                        DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "TB1"
-                                                                        Base027.Llamar(s, "Aceptar")
-                                                                        s.DialogResult = DialogResult.OK
-                                                                    End Sub
+                                ElegirFiltrando(b, "TB1")
                                 Base027.Clic(Base027.Ctl(r, "BTteCodigo"))
                                 vistos.Add(Texto(r, "TFecha") & "|" & Texto(r, "TTercero") & "|" & Texto(r, "TTipoMat") & "|" & Texto(r, "LTteTipo") & "|" & Texto(r, "TTteCodigo") & "|" & Texto(r, "LTteCodigoNombre"))
                                 DirectCast(Base027.Ctl(r, "TUds"), TextBox).Text = "2"
@@ -221,6 +222,91 @@ Public Class BotonesPorcinoTests
             StrTrazabilidad.ClMatanzaPorcino.PantallaPartidas(Nothing)
             ' Imprimir lista: the batches listed, in the print preview.
             Assert.True("Partidas|2" = visto, visto & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' An input box (SW's XF_Inputbox) answered with a text.
+    Private Shared Sub Responder(b As Base027, texto As String)
+        b.Dialogos.Acciones("XF_Inputbox") = Sub(w)
+                                                 CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
+                                                 w.AcceptButton.PerformClick()
+                                             End Sub
+    End Sub
+
+    Private Shared Function Articulos(f As Form) As String
+        Return String.Join(",", DirectCast(Base027.Ctl(f, "LVArticulos"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text).Where(Function(c) c.EndsWith("B")))
+    End Function
+
+    <Fact>
+    Public Sub PesajeDePiezas_DatosDeLaPesadaDesdeSusBotonesYMenus()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('LOMOB','PALEB')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_PRODUCTO_TERMINADO, TIPO_PRECIO) VALUES ('LOMOB', 'Lomo B', 'FB1', 1, 0), ('PALEB', 'Paleta B', 'FB2', 1, 0)")
+            b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo IN ('FB1','FB2')")
+            b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('FB1', 'Lomos B'), ('FB2', 'Paletas B')")
+            b.Sql("DELETE FROM TB_DESPIECES WHERE Cod_Despiece='DB1'")
+            b.Sql("INSERT INTO TB_DESPIECES (Cod_Despiece, Descripcion) VALUES ('DB1', 'Despiece B')")
+            b.Sql("DELETE FROM TB_DESPIECE_ELEM WHERE COD_DESPIECE='DB1'")
+            b.Sql("INSERT INTO TB_DESPIECE_ELEM (COD_ARTICULO, COD_ELEMENTO, COD_DESPIECE, ORDEN) VALUES ('CANALB', 'PALEB', 'DB1', 1)")
+            b.Sql("DELETE FROM TB_MARCAS WHERE Marca='MB'")
+            b.Sql("INSERT INTO TB_MARCAS (Marca, Descripcion) VALUES ('MB', 'Marca B')")
+            b.Sql("DELETE FROM TB_PARTES WHERE PARTE='PP-00042'")
+            b.Sql("INSERT INTO TB_PARTES (PARTE, NOMBRE, Tipo, Lote) VALUES ('PP-00042', 'Parte B', 'D', '42')")
+            b.Sql("DELETE FROM TB_PARTES_PT WHERE PARTE='PP-00042'")
+            b.Sql("INSERT INTO TB_PARTES_PT (PARTE, LINEA, COD_CAJAS, ARTICULO) VALUES ('PP-00042', 1, 'LOMOB', 'Lomo B')")
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='UsarPartesProd'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('UsarPartesProd', '1', '*', '*', '*')")
+            b.ST.Core.IniciarParametros = True
+            Dim vistos As New List(Of String)
+            Try
+                b.Dialogos.Acciones("FOpPesaje") =
+                    Sub(f)
+                        ' Datos › Seleccionar familia, then the cutting's "...".
+                        ElegirEnLista(b, "FB1")
+                        Base027.Clic(Base027.Ctl(f, "SeleccionarFamiliaToolStripMenuItem"))
+                        vistos.Add("familia=" & Articulos(f))
+                        ElegirFiltrando(b, "DB1")
+                        Base027.Clic(Base027.Ctl(f, "BDespiece"))
+                        vistos.Add("despiece=" & Texto(f, "TDespiece") & ":" & Articulos(f))
+                        ' The article's "...".
+                        ElegirFiltrando(b, "LOMOB")
+                        Base027.Clic(Base027.Ctl(f, "BCodArticulo"))
+                        vistos.Add("articulo=" & Texto(f, "TCodArticulo") & ":" & Texto(f, "LNombreArticulo"))
+                        ' Lot, brand and slaughter date.
+                        Responder(b, "77")
+                        Base027.Clic(Base027.Ctl(f, "BLote"))
+                        ElegirEnLista(b, "MB")
+                        Base027.Clic(Base027.Ctl(f, "BMarca"))
+                        Fecha(b, Today.AddDays(-2))
+                        Base027.Clic(Base027.Ctl(f, "BFechaMatanza"))
+                        vistos.Add("datos=" & Texto(f, "TLote") & ":" & Texto(f, "TMarca") & ":" & (Texto(f, "TFechaMatanza") = Format(Today.AddDays(-2), "d")) & ":" & (CStr(Base027.Llamar(f, "get_FechaSacrificio")) = Format(Today.AddDays(-2), "d")))
+                        ' Pesadas › Mostrar lista de pesadas: the detail tab.
+                        Base027.Clic(Base027.Ctl(f, "MostrarListaDePesadasMenuItem"))
+                        vistos.Add("lista=" & DirectCast(Base027.Ctl(f, "XtraTabC"), DevExpress.XtraTab.XtraTabControl).SelectedTabPage.Name)
+                        ' Operaciones › Pesaje por nº de línea del parte: none yet; then CAMBIAR PARTE (number 42).
+                        Base027.Clic(Base027.Ctl(f, "PesajePorNLíneaParteMenuItem"))
+                        Responder(b, "42")
+                        Base027.Clic(Base027.Ctl(f, "BCambiarParte"))
+                        vistos.Add("parte=" & Texto(f, "LParte") & ":" & Articulos(f))
+                        b.Dialogos.Acciones("XF_PesajeClasificadorPiezas") = Sub(w)
+                                                                                 vistos.Add("lineas=" & w.Text)
+                                                                                 w.Close()
+                                                                             End Sub
+                        Base027.Clic(Base027.Ctl(f, "PesajePorNLíneaParteMenuItem"))
+                        ' F11 - Cerrar pantalla.
+                        Base027.Clic(Base027.Ctl(f, "CerrarMenuItem"))
+                        vistos.Add("cerrada=" & Not f.Visible)
+                    End Sub
+                ' As INICIAR:TRANSFORMACION:PIEZAS opens it.
+                StrTrazabilidad.StrT.Datos.Produccion.PantallaPiezas("", "", "")
+                Assert.True({"familia=LOMOB", "despiece=DB1:PALEB", "articulo=LOMOB:Lomo B", "datos=77:MB:True:True", "lista=XtraTabPageDetalle",
+                             "parte=PP-00042:LOMOB", "lineas=Pesaje clasificador de piezas", "cerrada=True"}.SequenceEqual(vistos),
+                            String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Seleccione antes el parte"))
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='UsarPartesProd'")
+                b.ST.Core.IniciarParametros = True
+            End Try
         End Using
     End Sub
 

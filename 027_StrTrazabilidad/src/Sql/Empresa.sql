@@ -4529,6 +4529,8 @@ CREATE TABLE TB_PARTES (
     FECHA_RECEPCION datetime,
     COD_PROVEEDOR varchar(20),
     COD_CLIENTE varchar(20),
+    -- The customer's centre of the order (FOpPesaje's CambiarParte reads it).
+    COD_CENTRO_CLI varchar(20),
     COD_GANADERO varchar(20),
     COD_PEDIDO varchar(22),
     COD_PEDIDO_COMPRA varchar(22),
