@@ -1,3 +1,4 @@
+Imports System.IO
 Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
@@ -244,12 +245,12 @@ Public Class BotonesPorcinoTests
             b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_PRODUCTO_TERMINADO, TIPO_PRECIO) VALUES ('LOMOB', 'Lomo B', 'FB1', 1, 0), ('PALEB', 'Paleta B', 'FB2', 1, 0)")
             b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo IN ('FB1','FB2')")
             b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('FB1', 'Lomos B'), ('FB2', 'Paletas B')")
-            b.Sql("DELETE FROM TB_DESPIECES WHERE Cod_Despiece='DB1'")
-            b.Sql("INSERT INTO TB_DESPIECES (Cod_Despiece, Descripcion) VALUES ('DB1', 'Despiece B')")
-            b.Sql("DELETE FROM TB_DESPIECE_ELEM WHERE COD_DESPIECE='DB1'")
-            b.Sql("INSERT INTO TB_DESPIECE_ELEM (COD_ARTICULO, COD_ELEMENTO, COD_DESPIECE, ORDEN) VALUES ('CANALB', 'PALEB', 'DB1', 1)")
-            b.Sql("DELETE FROM TB_MARCAS WHERE Marca='MB'")
-            b.Sql("INSERT INTO TB_MARCAS (Marca, Descripcion) VALUES ('MB', 'Marca B')")
+            b.Sql("DELETE FROM TB_DESPIECES WHERE Cod_Despiece IN ('DB1','DB2')")
+            b.Sql("INSERT INTO TB_DESPIECES (Cod_Despiece, Descripcion) VALUES ('DB1', 'Despiece B'), ('DB2', 'Despiece B2')")
+            b.Sql("DELETE FROM TB_DESPIECE_ELEM WHERE COD_DESPIECE IN ('DB1','DB2')")
+            b.Sql("INSERT INTO TB_DESPIECE_ELEM (COD_ARTICULO, COD_ELEMENTO, COD_DESPIECE, ORDEN) VALUES ('CANALB', 'PALEB', 'DB1', 1), ('CANALB', 'LOMOB', 'DB2', 1)")
+            b.Sql("DELETE FROM TB_MARCAS WHERE Marca IN ('MB','MB2')")
+            b.Sql("INSERT INTO TB_MARCAS (Marca, Descripcion) VALUES ('MB', 'Marca B'), ('MB2', 'Marca B2')")
             b.Sql("DELETE FROM TB_PARTES WHERE PARTE='PP-00042'")
             b.Sql("INSERT INTO TB_PARTES (PARTE, NOMBRE, Tipo, Lote) VALUES ('PP-00042', 'Parte B', 'D', '42')")
             b.Sql("DELETE FROM TB_PARTES_PT WHERE PARTE='PP-00042'")
@@ -268,6 +269,9 @@ Public Class BotonesPorcinoTests
                         ElegirFiltrando(b, "DB1")
                         Base027.Clic(Base027.Ctl(f, "BDespiece"))
                         vistos.Add("despiece=" & Texto(f, "TDespiece") & ":" & Articulos(f))
+                        ElegirFiltrando(b, "DB2")
+                        Base027.Clic(Base027.Ctl(f, "SeleccionarDespieceMenuItem"))
+                        vistos.Add("despiece=" & Texto(f, "TDespiece") & ":" & Articulos(f))
                         ' The article's "...".
                         ElegirFiltrando(b, "LOMOB")
                         Base027.Clic(Base027.Ctl(f, "BCodArticulo"))
@@ -280,6 +284,14 @@ Public Class BotonesPorcinoTests
                         Fecha(b, Today.AddDays(-2))
                         Base027.Clic(Base027.Ctl(f, "BFechaMatanza"))
                         vistos.Add("datos=" & Texto(f, "TLote") & ":" & Texto(f, "TMarca") & ":" & (Texto(f, "TFechaMatanza") = Format(Today.AddDays(-2), "d")) & ":" & (CStr(Base027.Llamar(f, "get_FechaSacrificio")) = Format(Today.AddDays(-2), "d")))
+                        ' The same from the Datos menu.
+                        Responder(b, "78")
+                        Base027.Clic(Base027.Ctl(f, "CambiarLoteToolStripMenuItem"))
+                        ElegirEnLista(b, "MB2")
+                        Base027.Clic(Base027.Ctl(f, "CambiarMarcaToolStripMenuItem"))
+                        Fecha(b, Today.AddDays(-3))
+                        Base027.Clic(Base027.Ctl(f, "CambiarFechaMatanzaMenuItem"))
+                        vistos.Add("datos=" & Texto(f, "TLote") & ":" & Texto(f, "TMarca") & ":" & (Texto(f, "TFechaMatanza") = Format(Today.AddDays(-3), "d")) & ":" & (CStr(Base027.Llamar(f, "get_FechaSacrificio")) = Format(Today.AddDays(-3), "d")))
                         ' Pesadas › Mostrar lista de pesadas: the detail tab.
                         Base027.Clic(Base027.Ctl(f, "MostrarListaDePesadasMenuItem"))
                         vistos.Add("lista=" & DirectCast(Base027.Ctl(f, "XtraTabC"), DevExpress.XtraTab.XtraTabControl).SelectedTabPage.Name)
@@ -299,13 +311,109 @@ Public Class BotonesPorcinoTests
                     End Sub
                 ' As INICIAR:TRANSFORMACION:PIEZAS opens it.
                 StrTrazabilidad.StrT.Datos.Produccion.PantallaPiezas("", "", "")
-                Assert.True({"familia=LOMOB", "despiece=DB1:PALEB", "articulo=LOMOB:Lomo B", "datos=77:MB:True:True", "lista=XtraTabPageDetalle",
+                Assert.True({"familia=LOMOB", "despiece=DB1:PALEB", "despiece=DB2:LOMOB", "articulo=LOMOB:Lomo B", "datos=77:MB:True:True", "datos=78:MB2:True:True", "lista=XtraTabPageDetalle",
                              "parte=PP-00042:LOMOB", "lineas=Pesaje clasificador de piezas", "cerrada=True"}.SequenceEqual(vistos),
                             String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Seleccione antes el parte"))
             Finally
                 b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='UsarPartesProd'")
                 b.ST.Core.IniciarParametros = True
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PesajeDeRecepcion_EtiquetasPesadasYFinal()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "porc-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 12.5")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='PRQ'")
+                b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('PRQ', 'Proveedores Q', 'P', 'A')")
+                b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='PQ1'")
+                b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('PQ1', 'Proveedor Q', 'PRQ', 'A')")
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='CANALQ'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('CANALQ', 'Canal Q', 0)")
+                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='CAMQ'")
+                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('CAMQ', 'Camara Q')")
+                b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_TERCERO='PQ1'")
+                b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_ARTICULO='CANALQ'")
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE COD_ARTICULO='CANALQ'")
+                b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC'")
+                b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PA', 'EMP1', '01', '9999', 70, 0, 1)")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='RECQ'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_RECEPCION) VALUES ('RECQ', 'Recepción Q', '^XA^FDREC {CodArticulo} {Id}^FS^XZ', 1)")
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='EtiRecCodFormato'")
+                b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('EtiRecCodFormato', 'RECQ', '*', '*', '*')")
+                b.ST.Core.IniciarParametros = True
+                b.Dialogos.Respuesta = DialogResult.Yes
+                Dim vistos As New List(Of String)
+                ' The labels received that carry a text (the stand-in's folder).
+                Dim etiquetas = Function(texto As String) If(Directory.Exists(carpeta), Directory.GetFiles(carpeta).Count(Function(a) File.ReadAllText(a).Contains(texto)), 0)
+                Dim pesaje As Action(Of Form) = Nothing
+                pesaje = Sub(f)
+                             If Base027.Ctl(f, "Visor1").Logistica Is Nothing Then b.Dialogos.Acciones("FOpPesaje") = pesaje : Return
+                             Dim destino = DirectCast(Base027.Ctl(f, "CoDetalleDestino"), ComboBox)
+                             destino.SelectedIndex = destino.Items.Count - 1
+                             DirectCast(Base027.Ctl(f, "TCodArticulo"), TextBox).Text = "CANALQ"
+                             Base027.Llamar(f, "CambiarArticuloManual")
+                             DirectCast(Base027.Ctl(f, "CoEstado"), ComboBox).SelectedIndex = 0
+                             Dim pesar = Sub()
+                                             Base027.Clic(Base027.Ctl(Base027.Ctl(f, "Visor1"), "BPeso"))
+                                             Base027.Pausa(300)
+                                             Base027.Clic(Base027.Ctl(f, "BGrabar"))
+                                             Base027.Pausa(500)
+                                         End Sub
+                             pesar()
+                             Dim id = CStr(Base027.Ctl(f, "_UltimoId"))
+                             vistos.Add("pesada=" & etiquetas("REC CANALQ " & id & "^"))
+                             ' Etiquetas › Repetir última etiqueta, then Obtener etiqueta de totales.
+                             Base027.Clic(Base027.Ctl(f, "RepetirUltimaEtiquetaMenuItem"))
+                             Base027.Pausa(500)
+                             vistos.Add("repetida=" & etiquetas("REC CANALQ " & id & "^"))
+                             Base027.Clic(Base027.Ctl(f, "EtiquetaTotalesMenuItem"))
+                             Base027.Pausa(500)
+                             vistos.Add("totales=" & etiquetas("REC  ^") & ":" & Texto(f, "LTotalKg"))
+                             ' Pesadas › Mostrar lista de pesadas, then Borrar pesada on its row.
+                             Base027.Clic(Base027.Ctl(f, "MostrarListaDePesadasMenuItem"))
+                             Dim detalle = DirectCast(Base027.Ctl(f, "GridDetalle"), DevExpress.XtraGrid.GridControl).MainView
+                             vistos.Add("detalle=" & detalle.RowCount)
+                             Base027.Clic(Base027.Ctl(f, "BorrarPesadaMenuItem"))
+                             vistos.Add("borrada=" & b.Valor("SELECT COUNT(*) FROM ELEM_RECEPCION WHERE ID='" & id & "'") & ":" & detalle.RowCount)
+                             ' A new weighing, then Finalizar recepción.
+                             pesar()
+                             vistos.Add("finalizar=" & DirectCast(Base027.Ctl(f, "FinalizarRecepcionMenuItem"), ToolStripMenuItem).Visible)
+                             ' A line out of step with its weighings (as one typed by hand leaves it), recalculated on finishing.
+                             b.Sql("UPDATE TB_ALBC_LIN SET KG_REAL=99, UD_REAL=9 WHERE COD_ARTICULO='CANALQ'")
+                             Base027.Clic(Base027.Ctl(f, "FinalizarRecepcionMenuItem"))
+                             vistos.Add("cerrada=" & Not f.Visible)
+                             If f.Visible Then f.Close()
+                         End Sub
+                b.Dialogos.Acciones("FOpPesaje") = pesaje
+                b.Dialogos.Acciones("FRecepcionar") = Sub(f)
+                                                          Base027.Llamar(f, "FRecepcionar_Activated", f, EventArgs.Empty)
+                                                          DirectCast(Base027.Ctl(f, "RaNoHayPedidoPrevio"), RadioButton).Checked = True
+                                                          DirectCast(Base027.Ctl(f, "LOrigenTipoTercero"), Control).Text = "PRQ"
+                                                          DirectCast(Base027.Ctl(f, "TOrigenTercero"), Control).Text = "PQ1"
+                                                          Base027.Clic(Base027.Ctl(f, "BSiguiente"))
+                                                          DirectCast(Base027.Ctl(f, "TReferencia"), Control).Text = "ALB-Q"
+                                                          Base027.Clic(Base027.Ctl(f, "BSiguiente"))
+                                                      End Sub
+                ' As INICIAR:RECEPCION opens it: no previous order, supplier PQ1.
+                StrTrazabilidad.StrT.Operaciones.Recepcion()
+                Base027.Pausa(500)
+                ' The weighing's label, again, and the totals' (the counters then zeroed); the weighing
+                ' listed and deleted; the reception finished with its line recalculated from its weighings.
+                Assert.True({"pesada=1", "repetida=2", "totales=1:", "detalle=1", "borrada=0:0", "finalizar=True", "cerrada=True"}.SequenceEqual(vistos),
+                            String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal(b.Valor("SELECT COALESCE(SUM(PESO_BRUTO-TARA),0) || ':' || SUM(NUM_BULTOS) FROM ELEM_RECEPCION WHERE COD_ARTICULO='CANALQ'"),
+                             b.Valor("SELECT KG_REAL || ':' || UD_REAL FROM TB_ALBC_LIN WHERE COD_ARTICULO='CANALQ'"))
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='EtiRecCodFormato'")
+                b.ST.Core.IniciarParametros = True
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
             End Try
         End Using
     End Sub
