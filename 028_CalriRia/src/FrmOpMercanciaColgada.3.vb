@@ -409,7 +409,7 @@ Partial Public Class FrmOpMercanciaColgada
 			End If
 		End Try
 	End Function
-	Private Sub TId_DoubleClick(sender As System.Object, e As System.EventArgs) Handles TId.DoubleClick, BIds.Click
+	Private Sub TId_DoubleClick(sender As System.Object, e As System.EventArgs) Handles TId.DoubleClick
 		Try
 			Dim Cuenta As Integer = 0
 			Dim AnteriorId As String = ""

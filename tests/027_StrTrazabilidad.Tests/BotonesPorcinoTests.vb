@@ -418,4 +418,33 @@ Public Class BotonesPorcinoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Contrato_CancelarCambiosDeLaLinea()
+        Using b As New Base027
+            b.Sql("DELETE FROM ContratosLin WHERE IdContrato=9331")
+            b.Sql("DELETE FROM ContratosCab WHERE IdContrato=9331")
+            b.Sql("INSERT INTO ContratosCab (IdContrato, Contrato, Nombre, EsCompra) VALUES (9331, 'CTB', 'Contrato B', 0)")
+            b.Sql("INSERT INTO ContratosLin (IdContrato, Linea, Orden, Descripcion, CantidadEstimada, TipoPrecio, PrecioMon, PDto1, PDto2, PDto3) VALUES (9331, 1, 1, 'Lomo de temporada', 10, 1, 4.5, 0, 0, 0)")
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("frmContrato") =
+                Sub(f)
+                    Dim v = DirectCast(Base027.Ctl(f, "GridView1"), GridView)
+                    v.FocusedRowHandle = 0
+                    v.SelectRow(0)
+                    Base027.Pausa()
+                    Dim descripcion = DirectCast(Base027.Ctl(f, "TDescripcion"), Control)
+                    vistos.Add(descripcion.Text & "|" & DirectCast(Base027.Ctl(f, "BCancelarLinea"), Control).Enabled)
+                    descripcion.Text = "Cambiada"
+                    ' Cancelar cambios (a draft contract): the line as saved again.
+                    Base027.Clic(Base027.Ctl(f, "BCancelarLinea"))
+                    vistos.Add(descripcion.Text)
+                    b.Dialogos.Respuesta = DialogResult.No
+                    f.Close()
+                End Sub
+            b.ST.Core.Empresa.Contratos.WinPantallaEditar(9331)
+            Assert.True({"Lomo de temporada|True", "Lomo de temporada"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("Lomo de temporada", b.Valor("SELECT Descripcion FROM ContratosLin WHERE IdContrato=9331"))
+        End Using
+    End Sub
+
 End Class
