@@ -447,4 +447,56 @@ Public Class BotonesPorcinoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Partes_RellenarListaEImprimirParte()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_PARTES WHERE PARTE='D3300001'")
+            b.Sql("INSERT INTO TB_PARTES (PARTE, TIPO, NOMBRE, FECHA) VALUES ('D3300001', 'D', 'Despiece B', " & b.ST.Core.dbE.SQL.A_Fecha(Today.AddDays(-1)) & ")")
+            ' A report of the orders (alias P, as the list's print filters them).
+            Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+            For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+                b.Sql("DELETE FROM " & t & " WHERE INFORME='PPB'")
+            Next
+            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('PPB', 'Parte B', 'Produccion', 1, 0, 0, 1, 1, 'DX')")
+            b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('PPB', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'P.PARTE,P.NOMBRE', 'TB_PARTES P', 'P.PARTE', 1)")
+            b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('PPB', 1, 1, 1, 'C', 'NOMBRE', 1, 0, 0, 0)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim vistos As New List(Of String)
+            Dim accion = Sub(l As Form)
+                             Dim g = DirectCast(Base027.Ctl(l, "_strGridPartes"), DorraLor.XtraGridManager).GridV
+                             Dim fila = Function() Enumerable.Range(0, g.RowCount).Where(Function(i) g.GetDataRow(i)(0).ToString = "D3300001").DefaultIfEmpty(-1).First()
+                             vistos.Add("hoy=" & fila())
+                             ' Listado › Rellenar lista from yesterday.
+                             DirectCast(Base027.Ctl(l, "TFecha_0"), Control).Text = Format(Today.AddDays(-1), "d")
+                             Base027.Clic(Base027.Ctl(l, "MeRellenaLista"))
+                             vistos.Add("ayer=" & (fila() >= 0))
+                             ' Imprimir parte: the order in view with the report chosen.
+                             g.FocusedRowHandle = fila()
+                             b.Dialogos.Acciones("FSeleccionaInforme") = Sub(s)
+                                                                             DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "PPB"
+                                                                             CType(s.AcceptButton, Button).PerformClick()
+                                                                         End Sub
+                             Dim antes = Trabajos()
+                             Base027.Clic(Base027.Ctl(l, "BImprimir"))
+                             Dim fin = Now.AddSeconds(20)
+                             Do While Trabajos() = antes AndAlso Now < fin
+                                 Base027.Pausa(500)
+                             Loop
+                             vistos.Add("impresos=" & (Trabajos() - antes))
+                             l.Close()
+                         End Sub
+            Dim hecho = False
+            b.Dialogos.Acciones("FPartes") = Sub(w)
+                                                 hecho = True
+                                                 accion(w)
+                                             End Sub
+            Base027.Clic(Base027.Ctl(m, "PartesDeDespieceToolStripMenuItem"))
+            If Not hecho Then
+                b.Dialogos.Acciones.Remove("FPartes")
+                accion(Base027.Abierto("FPartes"))
+            End If
+            Assert.True({"hoy=-1", "ayer=True", "impresos=1"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class

@@ -148,7 +148,7 @@ Public Class FPartes
         End Try
     End Function
 
-    Private Sub BLista_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BLista.Click
+    Private Sub BLista_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BLista.Click, MeRellenaLista.Click
         Call RellenaLV()
     End Sub
 
@@ -354,7 +354,7 @@ Public Class FPartes
         End Try
     End Sub
 
-    Private Sub MeImprimirParte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MeImprimirParte.Click
+    Private Sub MeImprimirParte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MeImprimirParte.Click, BImprimir.Click
         Try
             Dim Codigo As String = DimeCodigoActual()
             If Codigo <> "" Then
