@@ -139,7 +139,12 @@ Public Class BotonesPorcinoTests
             b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo) VALUES ('PRB', 'Proveedores B', 'P')")
             b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO IN ('GB1','TB1')")
             b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('GB1', 'Granja B1', 'PRB', 'A'), ('TB1', 'Transportes B1', 'PRB', 'A')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='GB2'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('GB2', 'Granja B2', 'PRB', 'A')")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='GB2'")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO, COD_TERCERO, COD_CENTRO, NOMBRE) VALUES ('PRB', 'GB2', 'C2', 'Nave 2')")
             b.Sql("DELETE FROM TB_MATANZA_PLANIF")
+            b.Sql("DELETE FROM TB_MATANZA_PLANIFL")
             InformePlanificacion(b)
             Dim vistos As New List(Of String)
             Try
@@ -169,6 +174,24 @@ Public Class BotonesPorcinoTests
                         g.FocusedRowHandle = 0
                         b.Dialogos.Acciones("FMatanzaPorcinoRegistrarPartida") =
                             Sub(r)
+                                ' Líneas › Nuevo: a detail of this line, its origin party, type and centre from their "...".
+                                b.Dialogos.Acciones("FMatanzaPorcinoPlanifDetalle") =
+                                    Sub(d)
+                                        ElegirEnLista(b, "PRB")
+                                        Base027.Clic(Base027.Ctl(d, "BTipoTercero"))
+                                        ElegirFiltrando(b, "GB2")
+                                        Base027.Clic(Base027.Ctl(d, "BTercero"))
+                                        b.Dialogos.Acciones("FGrDatos") = Sub(w)
+                                                                              Dim lv = DirectCast(Base027.Ctl(w, "LV"), ListView)
+                                                                              lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "C2").Selected = True
+                                                                              Base027.Clic(Base027.Ctl(w, "TSB_Seleccionar"))
+                                                                          End Sub
+                                        Base027.Clic(Base027.Ctl(d, "BCentro"))
+                                        vistos.Add("detalle=" & Texto(d, "TProveedor") & "|" & Texto(d, "LTipoTercero") & "|" & Texto(d, "TTercero") & "|" & Texto(d, "TCentro") & "|" & Texto(d, "LCentro"))
+                                        DirectCast(Base027.Ctl(d, "TUdsPrev"), TextBox).Text = "5"
+                                        Base027.Clic(Base027.Ctl(d, "TSB_Aceptar"))
+                                    End Sub
+                                Base027.Clic(Base027.Ctl(r, "TSB_DetalleNuevo"))
                                 Dim antes = Trabajos()
                                 Base027.Clic(Base027.Ctl(r, "ImprimirMenuItem"))
                                 Dim fin = Now.AddSeconds(20)
@@ -192,9 +215,10 @@ Public Class BotonesPorcinoTests
                 Assert.Equal(Format(Today.AddDays(1), "d") & "|GB1|PB|PRB|TB1|Transportes B1", vistos(0))
                 Assert.Equal("GB1|" & Format(Today.AddDays(1), "yyyy-MM-dd") & "|1|PB|TB1", b.Valor("SELECT Proveedor || '|' || SUBSTR(FECHA,1,10) || '|' || LINEA || '|' || TipoMat || '|' || COD_TRANSPORT FROM TB_MATANZA_PLANIF"))
                 ' Imprimir sends the line's MatPlanif to the printer, Vista previa shows its page, Impresora offers the printers.
-                Assert.Equal({"filas=1", "impresos=1"}, vistos.Skip(1).Take(2))
-                Assert.True(vistos(3).StartsWith("previa=") AndAlso vistos(3).Contains("Page 1"), vistos(3))
-                Assert.Equal("impresora=True", vistos(4))
+                Assert.True({"filas=1", "detalle=GB1|PRB|GB2|C2|Nave 2", "impresos=1"}.SequenceEqual(vistos.Skip(1).Take(3)), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal("GB1|1|1|GB2|C2|5", b.Valor("SELECT PROVEEDOR || '|' || LINEA || '|' || DETALLE || '|' || TERCERO || '|' || CENTRO || '|' || UDS_PREV FROM TB_MATANZA_PLANIFL"))
+                Assert.True(vistos(4).StartsWith("previa=") AndAlso vistos(4).Contains("Page 1"), vistos(4))
+                Assert.Equal("impresora=True", vistos(5))
                 Assert.Contains(b.Dialogos.Vistos, Function(v) v.StartsWith("Print:") AndAlso v.Contains("PDF"))
             Finally
                 b.Sql("DELETE FROM Mat_Tipos WHERE Tipo='PB'")

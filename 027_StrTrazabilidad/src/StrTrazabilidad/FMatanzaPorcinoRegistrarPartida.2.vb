@@ -70,6 +70,13 @@ Partial Public Class FMatanzaPorcinoRegistrarPartida
         ClMatanzaPorcino.Planificacion.Imprimir(TTercero.Text.Trim, CDate(TFecha.Text).Date, SL.__DB.__A_Integer(TLinea.Text), TST_FormatoImpresion.Text, sender Is VistaPreviaMenuItem, _PSetting)
     End Sub
 
+    ' A detail of the saved line (TB_MATANZA_PLANIFL) in the first commit's FMatanzaPorcinoPlanifDetalle.
+    Private Sub TSB_DetalleNuevo_Click(sender As Object, e As EventArgs) Handles TSB_DetalleNuevo.Click
+        If z_Proveedor = "" Then MsgBox("Grabe antes la partida") : Return
+        Dim F As New FMatanzaPorcinoPlanifDetalle With {.z_Proveedor = z_Proveedor, .z_Fecha = z_Fecha, .z_Linea = z_Linea, .z_Detalle = 0}
+        F.ShowDialog()
+    End Sub
+
     Private Sub ImpresoraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImpresoraToolStripMenuItem.Click
         If _PSetting Is Nothing Then _PSetting = New Printing.PrinterSettings
         SW.Impresora.Mostrar(_PSetting)
