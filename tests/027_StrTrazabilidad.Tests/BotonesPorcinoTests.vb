@@ -315,6 +315,12 @@ Public Class BotonesPorcinoTests
                         Base027.Clic(Base027.Ctl(f, "CambiarMarcaToolStripMenuItem"))
                         Fecha(b, Today.AddDays(-3))
                         Base027.Clic(Base027.Ctl(f, "CambiarFechaMatanzaMenuItem"))
+                        ' Cambiar fecha de producción and Cambiar lote alfanumérico (lote2).
+                        Fecha(b, Today.AddDays(-1))
+                        Base027.Clic(Base027.Ctl(f, "CambiarFechaProduccionMenuItem"))
+                        Responder(b, "AB12")
+                        Base027.Clic(Base027.Ctl(f, "CambiarLoteAlfanuméricolote2ToolStripMenuItem"))
+                        vistos.Add("produccion=" & (CStr(Base027.Llamar(f, "get_FechaProduccion")) = Format(Today.AddDays(-1), "d")) & ":" & Texto(f, "TLote2"))
                         vistos.Add("datos=" & Texto(f, "TLote") & ":" & Texto(f, "TMarca") & ":" & (Texto(f, "TFechaMatanza") = Format(Today.AddDays(-3), "d")) & ":" & (CStr(Base027.Llamar(f, "get_FechaSacrificio")) = Format(Today.AddDays(-3), "d")))
                         ' Pesadas › Mostrar lista de pesadas: the detail tab.
                         Base027.Clic(Base027.Ctl(f, "MostrarListaDePesadasMenuItem"))
@@ -335,7 +341,7 @@ Public Class BotonesPorcinoTests
                     End Sub
                 ' As INICIAR:TRANSFORMACION:PIEZAS opens it.
                 StrTrazabilidad.StrT.Datos.Produccion.PantallaPiezas("", "", "")
-                Assert.True({"familia=LOMOB", "despiece=DB1:PALEB", "despiece=DB2:LOMOB", "articulo=LOMOB:Lomo B", "datos=77:MB:True:True", "datos=78:MB2:True:True", "lista=XtraTabPageDetalle",
+                Assert.True({"familia=LOMOB", "despiece=DB1:PALEB", "despiece=DB2:LOMOB", "articulo=LOMOB:Lomo B", "datos=77:MB:True:True", "produccion=True:AB12", "datos=78:MB2:True:True", "lista=XtraTabPageDetalle",
                              "parte=PP-00042:LOMOB", "lineas=Pesaje clasificador de piezas", "cerrada=True"}.SequenceEqual(vistos),
                             String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Seleccione antes el parte"))

@@ -577,6 +577,18 @@ Salir:
         End If
     End Sub
 
+    ' The production date of the weighings (the origin data's), the same way.
+    Private Sub CambiarFechaProduccionMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarFechaProduccionMenuItem.Click
+        Dim F As String = FechaProduccion
+        If SW.Util.MostrarCalendario(F) Then FechaProduccion = F
+    End Sub
+
+    ' The alphanumeric lot (TLote2), asked as SeleccionarLote asks the lot.
+    Private Sub CambiarLoteAlfanumericoMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarLoteAlfanuméricolote2ToolStripMenuItem.Click
+        Dim l As String = TLote2.Text
+        If SW.Util.StrInputBox("Lote2:", l, False, False, "", False, False, True, False) Then TLote2.Text = l
+    End Sub
+
     ' The article picker of F5 in TCodArticulo.
     Private Sub BCodArticulo_Click(sender As Object, e As EventArgs) Handles BCodArticulo.Click
         Dim itemseleccionado As String = _Sesion.Db.WPantalla_Seleccion("COD_ARTICULO,NOMBRE", "ARTICULOS", "FECHA_BLOQUEO IS NULL", "", "NOMBRE", "COD_ARTICULO,NOMBRE",
