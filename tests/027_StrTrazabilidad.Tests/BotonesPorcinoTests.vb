@@ -203,6 +203,12 @@ Public Class BotonesPorcinoTests
                                 Base027.Clic(Base027.Ctl(r, "VistaPreviaMenuItem"))
                                 Base027.Pausa(1000)
                                 vistos.Add("previa=" & String.Join(";", b.Dialogos.Vistos))
+                                ' Modificar formato: MatPlanif in the report designer.
+                                b.Dialogos.Acciones("FMain") = Sub(w)
+                                                                   vistos.Add("formato=" & w.GetType.FullName & ":" & CStr(Base027.Ctl(w, "Infor").Informe))
+                                                                   w.Close()
+                                                               End Sub
+                                Base027.Clic(Base027.Ctl(r, "ModificarFormatoToolStripMenuItem"))
                                 Base027.Clic(Base027.Ctl(r, "ImpresoraToolStripMenuItem"))
                                 vistos.Add("impresora=" & (Base027.Ctl(r, "_PSetting") IsNot Nothing))
                                 r.Close()
@@ -218,7 +224,8 @@ Public Class BotonesPorcinoTests
                 Assert.True({"filas=1", "detalle=GB1|PRB|GB2|C2|Nave 2", "impresos=1"}.SequenceEqual(vistos.Skip(1).Take(3)), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Equal("GB1|1|1|GB2|C2|5", b.Valor("SELECT PROVEEDOR || '|' || LINEA || '|' || DETALLE || '|' || TERCERO || '|' || CENTRO || '|' || UDS_PREV FROM TB_MATANZA_PLANIFL"))
                 Assert.True(vistos(4).StartsWith("previa=") AndAlso vistos(4).Contains("Page 1"), vistos(4))
-                Assert.Equal("impresora=True", vistos(5))
+                Assert.Equal("formato=DrameZa.FMain:MatPlanif", vistos(5))
+                Assert.Equal("impresora=True", vistos(6))
                 Assert.Contains(b.Dialogos.Vistos, Function(v) v.StartsWith("Print:") AndAlso v.Contains("PDF"))
             Finally
                 b.Sql("DELETE FROM Mat_Tipos WHERE Tipo='PB'")

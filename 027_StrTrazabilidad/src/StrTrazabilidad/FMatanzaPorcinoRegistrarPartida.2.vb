@@ -77,6 +77,11 @@ Partial Public Class FMatanzaPorcinoRegistrarPartida
         F.ShowDialog()
     End Sub
 
+    ' The print format in the report designer, for administrators, as XF_Escandallo's Modificar formato does.
+    Private Sub ModificarFormatoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificarFormatoToolStripMenuItem.Click
+        If _ST.Core.Sistema.EsAdministrador(False, "") AndAlso TST_FormatoImpresion.Text <> "" Then StrT.Informes.Iniciar(TST_FormatoImpresion.Text, ParentForm)
+    End Sub
+
     Private Sub ImpresoraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImpresoraToolStripMenuItem.Click
         If _PSetting Is Nothing Then _PSetting = New Printing.PrinterSettings
         SW.Impresora.Mostrar(_PSetting)
