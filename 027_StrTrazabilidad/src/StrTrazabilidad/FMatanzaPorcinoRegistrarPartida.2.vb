@@ -66,8 +66,11 @@ Partial Public Class FMatanzaPorcinoRegistrarPartida
 
     ' The planning line in the format of TST_FormatoImpresion (the first commit's Planificacion.Imprimir).
     Private Sub ImprimirMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirMenuItem.Click, VistaPreviaMenuItem.Click
-        If Not IsDate(TFecha.Text) Then MsgBox("FECHA INCORRECTA") : Return
-        ClMatanzaPorcino.Planificacion.Imprimir(TTercero.Text.Trim, CDate(TFecha.Text).Date, SL.__DB.__A_Integer(TLinea.Text), TST_FormatoImpresion.Text, sender Is VistaPreviaMenuItem, _PSetting)
+        Try
+            ClMatanzaPorcino.Planificacion.Imprimir(TTercero.Text.Trim, CDate(TFecha.Text).Date, SL.__DB.__A_Integer(TLinea.Text), TST_FormatoImpresion.Text, sender Is VistaPreviaMenuItem, _PSetting)
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
     End Sub
 
     ' A detail of the saved line (TB_MATANZA_PLANIFL) in the first commit's FMatanzaPorcinoPlanifDetalle.
