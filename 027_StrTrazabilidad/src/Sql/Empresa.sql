@@ -4365,8 +4365,9 @@ CREATE TABLE TB_MATANZA_CAMBIO_EVDEBEX (
 );
 
 CREATE TABLE TB_MATANZA_CAMBIO_LIN (
-    Desde datetime,
-    Hasta datetime,
+    -- The net weight band (kg) of the line, as ClMatanzaPorcino.ActualizaCodigoArticulos reads it.
+    Desde decimal(18,4),
+    Hasta decimal(18,4),
     ART_ORIGEN varchar(50),
     ART_MACHO varchar(50),
     ART_HEMBRA varchar(50),
@@ -4539,6 +4540,8 @@ CREATE TABLE TB_PARTES (
     FECHA_RECEPCION datetime,
     COD_PROVEEDOR varchar(20),
     COD_CLIENTE varchar(20),
+    -- The customer's centre of the order (FOpPesaje's CambiarParte reads it).
+    COD_CENTRO_CLI varchar(20),
     COD_GANADERO varchar(20),
     COD_PEDIDO varchar(22),
     COD_PEDIDO_COMPRA varchar(22),
