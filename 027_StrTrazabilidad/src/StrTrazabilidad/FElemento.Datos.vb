@@ -43,7 +43,7 @@ Namespace StrTrazabilidad
             End Try
         End Sub
 
-        ' The pickers, as the element list picks the same values.
+        ' The pickers, as the element list picks the same values (the client as the document's card picks it).
         Private Sub BCodArticulo_Click(sender As Object, e As EventArgs) Handles BCodArticulo.Click
             StrT.Datos.Articulos.Seleccionar(TCodArticulo, False, "", LArticulo.Text, False, "COD_ARTICULO,NOMBRE", "COD_ARTICULO,NOMBRE", "COD_ARTICULO", False)
         End Sub
@@ -53,7 +53,7 @@ Namespace StrTrazabilidad
         End Sub
 
         Private Sub BCliente_Click(sender As Object, e As EventArgs) Handles BCliente.Click
-            StrT.Datos.Terceros.SeleccionarTercerosPorTipo(TCliente, "C")
+            StrT.Datos.Terceros.SeleccionarTercerosPorTipo(TCliente, "C", NoEditar:=True)
         End Sub
 
         ' The origin and destination of the element, as the element list's Ver origen / Ver destino.
