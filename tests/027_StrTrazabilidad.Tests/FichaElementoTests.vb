@@ -1,0 +1,160 @@
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' The element card (FElemento) as the element list's Editar registro opens it: the element's
+''' row in its fields, the "..." pickers and Aceptar saving what changed; and its buttons that open
+''' the element's origin, the element of origin, its slaughter lot and line, its Id (copied, and its
+''' screen) and its processed data.
+''' </summary>
+Public Class FichaElementoTests
+
+    Private Const IdOrigen As String = "2612159330001"
+    Private Const IdElem As String = "2612159330002"
+
+    ' Articles, a family and a customer to pick; the element IdElem (3 units of H3E1, made from
+    ' IdOrigen by transformation T-33, from line 2 of slaughter lot 93301).
+    Private Shared Sub Datos(b As Base027)
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('H3E1','H3E2')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('H3E1','Lomo H3'),('H3E2','Paleta H3')")
+        b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo='H3F'")
+        b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('H3F','Familia H3')")
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3K'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3K','Clientes H3','C')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H3CE'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H3CE','Cliente H3','H3K','A')")
+        b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('" & IdOrigen & "','" & IdElem & "')")
+        b.Sql("DELETE FROM ELEM_PROC WHERE ID='" & IdElem & "'")
+        b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, NUM_BULTOS, PESO_BRUTO, TARA, COD_CORTO, FAMILIA, TipoRegistro) VALUES ('" & IdOrigen & "','H3E1',2,20.5,0.5,'9331','CERDO','Recepcion')")
+        b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, NUM_BULTOS, PESO_BRUTO, TARA, COD_CORTO, FAMILIA, TipoRegistro, Origen, OrigenDetalle, ID_INICIAL, MatVId, MatVLinea) " &
+              "VALUES ('" & IdElem & "','H3E1',3,12.5,0.5,'9332','CERDO','Recepcion','Transformacion','T-33','" & IdOrigen & "','93301','2')")
+        b.Sql("DELETE FROM MV_Partidas WHERE Id=93301")
+        b.Sql("INSERT INTO MV_Partidas (Id, Fecha, Guia) VALUES (93301, '2026-12-15', 'G-H33')")
+        b.Sql("DELETE FROM MV_PartidasLin WHERE Id=93301")
+        b.Sql("INSERT INTO MV_PartidasLin (Id, Linea, Crotal, CodArticulo) VALUES (93301, 2, 'ES93302', 'H3E1')")
+    End Sub
+
+    ' The element list (all elements, as INICIAR:LISTA_ELEMENTOS opens it) with editing allowed
+    ' (MP_EditarPesadas): the list made, IdElem's row chosen and Editar registro pressed. The Id
+    ' screen it opens first is closed; the card is then answered by enTarjeta.
+    Private Shared Sub Editar(b As Base027, enTarjeta As Action(Of Form))
+        b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MP_EditarPesadas'")
+        b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MP_EditarPesadas', '1', '*', '*', '*')")
+        b.ST.Core.IniciarParametros = True
+        Try
+            b.Dialogos.Acciones("FElemento") = enTarjeta
+            b.Dialogos.Acciones("FElementosLista") = Sub(l)
+                                                         Base027.Llamar(l, "FElementosLista_Activated", l, EventArgs.Empty)
+                                                         Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+                                                         Dim v = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                         v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)("ID").ToString = IdElem)
+                                                         Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
+                                                         l.Close()
+                                                     End Sub
+            StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, StrTrazabilidad.FElementosLista.tiposRegistros.Todos)
+        Finally
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MP_EditarPesadas'")
+            b.ST.Core.IniciarParametros = True
+        End Try
+    End Sub
+
+    Private Shared Function Texto(f As Form, nombre As String) As Control
+        Return DirectCast(Base027.Ctl(f, nombre), Control)
+    End Function
+
+    <Fact>
+    Public Sub Editar_MuestraElElemento_LosSelectoresEligen_YAceptarGrabaLoCambiado()
+        Using b As New Base027
+            Datos(b)
+            Dim vistos As New List(Of String)
+            Editar(b, Sub(f)
+                          vistos.Add(String.Join("|", {"LId", "TCodArticulo", "TFamilia", "TUds", "TIdOrigen", "Label57"}.Select(Function(n) Texto(f, n).Text)))
+                          vistos.Add(DirectCast(f.Controls.Find("StatusStrip1", True)(0), StatusStrip).Items("LTabla").Text)
+                          ' Units typed; the article, family and customer picked with their "...".
+                          Texto(f, "TUds").Text = "5"
+                          Texto(f, "TCodArticulo").Text = ""
+                          b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                                  Texto(s, "TFiltro").Text = "H3E2"
+                                                                  Base027.Llamar(s, "Aceptar")
+                                                                  s.DialogResult = DialogResult.OK
+                                                              End Sub
+                          Base027.Clic(Base027.Ctl(f, "BCodArticulo"))
+                          b.Dialogos.Acciones("FGridLista") = Sub(g)
+                                                                  Dim v = DirectCast(Base027.Ctl(g, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                                  Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = "H3F")
+                                                                  v.ClearSelection()
+                                                                  v.FocusedRowHandle = fila
+                                                                  v.SelectRow(fila)
+                                                                  Base027.Llamar(g, "PulsarAceptar")
+                                                              End Sub
+                          Base027.Clic(Base027.Ctl(f, "BFamilia"))
+                          b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                                Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
+                                                                lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "H3CE").Selected = True
+                                                                Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
+                                                            End Sub
+                          Base027.Clic(Base027.Ctl(f, "BCliente"))
+                          vistos.Add(String.Join("|", {"TCodArticulo", "LArticulo", "TFamilia", "TCliente"}.Select(Function(n) Texto(f, n).Text)))
+                          Base027.Clic(Base027.Ctl(f, "BAceptar"))
+                          vistos.Add(f.DialogResult.ToString)
+                      End Sub)
+            Assert.True({IdElem & "|H3E1|CERDO|3|" & IdOrigen & "|Recepcion", "ELEM_RECEPCION", "H3E2|Paleta H3|H3F|H3CE", "OK"}.SequenceEqual(vistos),
+                        String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            ' Only what changed is written; the weights stay as they were.
+            Assert.Equal("H3E2|H3F|5|H3CE|12.5", b.Valor("SELECT COD_ARTICULO || '|' || FAMILIA || '|' || NUM_BULTOS || '|' || COD_CLIENTE || '|' || PESO_BRUTO FROM ELEM_RECEPCION WHERE ID='" & IdElem & "'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Botones_AbrenElOrigen_ElElementoDeOrigen_LaPartida_SuLinea_CopianElId_YAbrenSuPantalla_YLosDatosProcesados()
+        Using b As New Base027
+            Datos(b)
+            Dim vistos As New List(Of String)
+            Editar(b, Sub(f)
+                          ' The origin's "...": the transformation it came from.
+                          Dim antes = b.Dialogos.Vistos.Count
+                          Base027.Clic(Base027.Ctl(f, "BVerOrigen"))
+                          Base027.Pausa()
+                          vistos.Add(b.Dialogos.Vistos.Skip(antes).FirstOrDefault(Function(v) v.Contains("ORIGEN")) IsNot Nothing AndAlso b.Dialogos.Vistos.Skip(antes).First(Function(v) v.Contains("ORIGEN")).Contains("Transformación T-33"))
+                          ' Id origen ">": the card of the element of origin.
+                          b.Dialogos.Acciones("FElemento") = Sub(o)
+                                                                 vistos.Add(Texto(o, "LId").Text & "|" & Texto(o, "TUds").Text)
+                                                                 o.Close()
+                                                             End Sub
+                          Base027.Clic(Base027.Ctl(f, "BIdOrigen"))
+                          ' Id partida ">" and Línea ">": the slaughter lot and its line.
+                          b.Dialogos.Acciones("FMatVPartida") = Sub(p)
+                                                                    vistos.Add(Base027.Ctl(p, "z_Id").ToString & "|" & Texto(p, "TGuia").Text)
+                                                                    p.Close()
+                                                                End Sub
+                          Base027.Clic(Base027.Ctl(f, "BIdPartida"))
+                          b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(p)
+                                                                         vistos.Add(Texto(p, "LPartida").Text & "|" & Texto(p, "LLinea").Text & "|" & Texto(p, "TCrotal").Text)
+                                                                         p.Close()
+                                                                     End Sub
+                          Base027.Clic(Base027.Ctl(f, "BRomaneo"))
+                          ' The copy button: the Id on the clipboard.
+                          Base027.Clic(Base027.Ctl(f, "BCopiar"))
+                          Base027.Pausa()
+                          vistos.Add(SW.Sistema.PegarTexto())
+                          ' The Id's button: the element's Id screen.
+                          b.Dialogos.Acciones("FrmEditarID") = Sub(i)
+                                                                   vistos.Add(Texto(i, "TId").Text)
+                                                                   i.Close()
+                                                               End Sub
+                          Base027.Clic(Base027.Ctl(f, "BId"))
+                          ' Datos Procesados: the element's processed-data row, made and opened to edit.
+                          b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                                vistos.Add(String.Join(",", DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text)))
+                                                                g.Close()
+                                                            End Sub
+                          Base027.Clic(Base027.Ctl(f, "BDatosProcesados"))
+                          f.Close()
+                      End Sub)
+            Assert.True({"True", IdOrigen & "|2", "93301|G-H33", "93301|2|ES93302", IdElem, IdElem, IdElem}.SequenceEqual(vistos),
+                        String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Id copiado"))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM ELEM_PROC WHERE ID='" & IdElem & "'"))
+        End Using
+    End Sub
+
+End Class
