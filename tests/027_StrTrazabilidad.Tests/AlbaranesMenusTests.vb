@@ -87,13 +87,6 @@ Public Class AlbaranesMenusTests
         End Using
     End Sub
 
-    ' The jobs the default printer (CUPS-PDF "PDF") has completed.
-    Private Shared Function Trabajos() As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-    End Function
 
     <Fact>
     Public Sub Compras_ImprimirPedido_SaleEnLaImpresora()
@@ -111,21 +104,21 @@ Public Class AlbaranesMenusTests
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='AlbCFmtPedido'")
             b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('AlbCFmtPedido', 'PEDC', '*', '*', '*')")
             b.ST.Core.IniciarParametros = True
-            Dim antes = Trabajos()
+            Dim antes = Base027.Trabajos()
             Base027.Clic(Base027.Ctl(l, "ImprimirPedidoMenuItem"))
             Dim fin = Now.AddSeconds(20)
-            Do While Trabajos() = antes AndAlso Now < fin
+            Do While Base027.Trabajos() = antes AndAlso Now < fin
                 Base027.Pausa(500)
             Loop
-            Assert.True(antes + 1 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(antes + 1 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
             ' Selección › Imprimir › Pedido: the printer options accepted once for the selection.
             b.Dialogos.Acciones("FOpcionesImpresion") = Sub(o) Base027.Clic(Base027.Ctl(o, "BAceptar"))
             Base027.Clic(Base027.Ctl(l, "SelImprimirPedidoMenu"))
             fin = Now.AddSeconds(20)
-            Do While Trabajos() = antes + 1 AndAlso Now < fin
+            Do While Base027.Trabajos() = antes + 1 AndAlso Now < fin
                 Base027.Pausa(500)
             Loop
-            Assert.True(antes + 2 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(antes + 2 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='AlbCFmtPedido'")
             b.ST.Core.IniciarParametros = True
         End Using

@@ -173,13 +173,6 @@ Public Class AreasTests
         End Using
     End Sub
 
-    ' The jobs the default printer (CUPS-PDF) has completed.
-    Private Shared Function Trabajos() As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-    End Function
 
     <Fact>
     Public Sub ExpedicionDirecta_AlCerrarConAlbVImprimirAlCerrar_ImprimeElAlbaran()
@@ -205,19 +198,19 @@ Public Class AreasTests
                     b.Dialogos.Acciones("FAlbVEditar") = Sub(e) Base027.Clic(Base027.Ctl(e, "TSB_Grabar"))
                     b.Dialogos.Respuesta = DialogResult.Yes
                     b.Dialogos.Vistos.Clear()
-                    Dim antes = Trabajos()
+                    Dim antes = Base027.Trabajos()
                     b.ST.Core.Empresa.Docs.AlbV.WinPantallaEditarPedido(cod)
                     Assert.NotEqual("", b.Valor("SELECT FECHA_CIERRE FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'"))
                     If codigo = "" Then
                         Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No se ha definido formato de impresión"))
-                        Assert.Equal(antes, Trabajos())
+                        Assert.Equal(antes, Base027.Trabajos())
                         Continue For
                     End If
                     Dim fin = Now.AddSeconds(20)
-                    Do While Trabajos() = antes AndAlso Now < fin
+                    Do While Base027.Trabajos() = antes AndAlso Now < fin
                         Base027.Pausa(500)
                     Loop
-                    Assert.True(Trabajos() = antes + 1, String.Join(" / ", b.Dialogos.Vistos))
+                    Assert.True(Base027.Trabajos() = antes + 1, String.Join(" / ", b.Dialogos.Vistos))
                 Next
             Finally
                 b.Sql("DELETE FROM TB_CONFIG WHERE Parametro IN ('AlbVCodImpresion','AlbVImprimirAlCerrar')")

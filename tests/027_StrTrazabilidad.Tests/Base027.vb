@@ -130,6 +130,23 @@ Public Class Base027
         Return p
     End Function
 
+    ' The jobs the default printer (CUPS-PDF "PDF") has completed, once none is left pending (a
+    ' job of an earlier step still printing is counted before, not after).
+    Public Shared Function Trabajos() As Integer
+        For i = 1 To 100
+            If Lpstat("-o") = "" Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return Lpstat("-W completed -o").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
+    Private Shared Function Lpstat(argumentos As String) As String
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Trim
+    End Function
+
     Public Shared Sub Parar(p As Process)
         If Not p.HasExited Then p.Kill()
     End Sub

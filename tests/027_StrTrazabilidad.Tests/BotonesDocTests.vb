@@ -50,6 +50,8 @@ Public Class BotonesDocTests
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Llamar(m, "NuevaOfertaDeProveedorToolStripMenuItem_Click", m, EventArgs.Empty)
             Dim f = Base027.Abierto("FDoc")
+            ' Opciones › Actualizar datos: the suppliers kept by an earlier test are read again.
+            Base027.Clic(Base027.Ctl(f, "ActualizarDatosMenuItem"))
             Elegir(b, "H3A")
             Base027.Clic(Base027.Ctl(f, "BTercero"))
             Base027.Pausa()
@@ -180,13 +182,13 @@ Public Class BotonesDocTests
             Base027.Clic(Base027.Ctl(l, "TSB_Copiar"))
             Assert.Equal(3, Clipboard.GetText().Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).Length)
             pestanas.SelectedTabPage = DirectCast(Base027.Ctl(l, "XtraTabPageCab"), DevExpress.XtraTab.XtraTabPage)
-            Dim antes = Trabajos()
+            Dim antes = Base027.Trabajos()
             Base027.Clic(Base027.Ctl(l, "TSB_Imprimir"))
             Dim fin = Now.AddSeconds(20)
-            Do While Trabajos() = antes AndAlso Now < fin
+            Do While Base027.Trabajos() = antes AndAlso Now < fin
                 Base027.Pausa(500)
             Loop
-            Assert.True(antes + 1 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(antes + 1 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
             ' Filtro actual › Exportar a archivo de texto: the list to the file named in the dialog.
             Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "h33doc_depo.txt")
             IO.File.Delete(archivo)
@@ -279,12 +281,5 @@ Public Class BotonesDocTests
         End Using
     End Sub
 
-    ' The jobs the default printer (CUPS-PDF) has completed.
-    Private Shared Function Trabajos() As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-    End Function
 
 End Class

@@ -82,13 +82,6 @@ Public Class BotonesOfertasTests
         End Using
     End Sub
 
-    ' The jobs the default printer (CUPS-PDF "PDF") has completed.
-    Private Shared Function Trabajos() As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-    End Function
 
     <Fact>
     Public Sub Seleccion_Imprimir_SaleCadaOferta()
@@ -112,13 +105,13 @@ Public Class BotonesOfertasTests
                 If ids.Contains(r.Cells(0).Value?.ToString) Then r.Selected = True
             Next
             ' Selección › Imprimir: one job per offer selected, each counted as printed.
-            Dim antes = Trabajos()
+            Dim antes = Base027.Trabajos()
             Base027.Clic(Base027.Ctl(l, "SeleccionImprimirMenu"))
             Dim fin = Now.AddSeconds(30)
-            Do While Trabajos() < antes + 2 AndAlso Now < fin
+            Do While Base027.Trabajos() < antes + 2 AndAlso Now < fin
                 Base027.Pausa(500)
             Loop
-            Assert.True(antes + 2 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(antes + 2 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("1|1", b.Valor("SELECT (SELECT NumImpresiones FROM DocOfeCCab WHERE Id=" & ids(0) & ") || '|' || (SELECT NumImpresiones FROM DocOfeCCab WHERE Id=" & ids(1) & ")"))
             l.Close()
         End Using

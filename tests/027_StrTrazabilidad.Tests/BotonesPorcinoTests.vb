@@ -122,13 +122,6 @@ Public Class BotonesPorcinoTests
         b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('MatPlanif', 1, 1, 1, 'C', 'PROVEEDOR', 1, 0, 0, 0)")
     End Sub
 
-    ' The jobs the default printer (CUPS-PDF) has completed.
-    Private Shared Function Trabajos() As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-    End Function
 
     <Fact>
     Public Sub PlanificacionPorcino_LineaConSusSelectoresEImpresion()
@@ -192,13 +185,13 @@ Public Class BotonesPorcinoTests
                                         Base027.Clic(Base027.Ctl(d, "TSB_Aceptar"))
                                     End Sub
                                 Base027.Clic(Base027.Ctl(r, "TSB_DetalleNuevo"))
-                                Dim antes = Trabajos()
+                                Dim antes = Base027.Trabajos()
                                 Base027.Clic(Base027.Ctl(r, "ImprimirMenuItem"))
                                 Dim fin = Now.AddSeconds(20)
-                                Do While Trabajos() = antes AndAlso Now < fin
+                                Do While Base027.Trabajos() = antes AndAlso Now < fin
                                     Base027.Pausa(500)
                                 Loop
-                                vistos.Add("impresos=" & (Trabajos() - antes))
+                                vistos.Add("impresos=" & (Base027.Trabajos() - antes))
                                 b.Dialogos.Vistos.Clear()
                                 Base027.Clic(Base027.Ctl(r, "VistaPreviaMenuItem"))
                                 Base027.Pausa(1000)
@@ -513,13 +506,13 @@ Public Class BotonesPorcinoTests
                                                                              DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "PPB"
                                                                              CType(s.AcceptButton, Button).PerformClick()
                                                                          End Sub
-                             Dim antes = Trabajos()
+                             Dim antes = Base027.Trabajos()
                              Base027.Clic(Base027.Ctl(l, "BImprimir"))
                              Dim fin = Now.AddSeconds(20)
-                             Do While Trabajos() = antes AndAlso Now < fin
+                             Do While Base027.Trabajos() = antes AndAlso Now < fin
                                  Base027.Pausa(500)
                              Loop
-                             vistos.Add("impresos=" & (Trabajos() - antes))
+                             vistos.Add("impresos=" & (Base027.Trabajos() - antes))
                              l.Close()
                          End Sub
             Dim hecho = False

@@ -7,14 +7,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' party (payment addresses, slaughter data, the NIF check, a new e-mail, the notes).
 ''' </summary>
 Public Class BotonesTercerosTests
-    Implements IDisposable
-
-    ' The tariffs made here go after each test: FTarifas' tests edit the tariff in focus of its list.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Using b As New Base027
-            b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa IN ('H3V','H3K','H3W')")
-        End Using
-    End Sub
 
     ' Third party H33A, a customer type, an agent, a sales tariff, a payment form, an invoicing
     ' type, a route, an agency (of another third party), a quality sheet, a country and a report.
@@ -276,13 +268,6 @@ Public Class BotonesTercerosTests
         End Using
     End Sub
 
-    ' The jobs the default printer (CUPS-PDF) has completed.
-    Private Shared Function Trabajos() As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-    End Function
 
     ' The third parties' list, Selección › Imprimir › Tarifas: the tariff of each third party
     ' selected printed once with the tariffs' report chosen (two third parties, two tariffs).
@@ -315,14 +300,14 @@ Public Class BotonesTercerosTests
                          CType(s.AcceptButton, Button).PerformClick()
                      End Sub
             b.Dialogos.Acciones("FSeleccionaInforme") = elegir
-            Dim antes = Trabajos()
+            Dim antes = Base027.Trabajos()
             Base027.Clic(f.TarifasToolStripMenuItem)
             Dim fin = Now.AddSeconds(30)
-            Do While Trabajos() < antes + 2 AndAlso Now < fin
+            Do While Base027.Trabajos() < antes + 2 AndAlso Now < fin
                 Base027.Pausa(500)
             Loop
             Assert.Equal("TF,TF", String.Join(",", elegidos))
-            Assert.True(antes + 2 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(antes + 2 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

@@ -358,10 +358,10 @@ Public Class BotonesVacunoTests
                     vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Select(Function(x) If(x.Contains("previa") OrElse x.Contains("Page 1"), "vista previa", x)))
                     ' The lot now settled shows Imprimir talón, which prints in MatVFmtLiqTalon.
                     Dim talon = DirectCast(Base027.Ctl(p, "BImprimirTalon"), Button)
-                    Dim trabajos = BotonesVacunoTests.Trabajos()
+                    Dim trabajos = Base027.Trabajos()
                     Base027.Clic(talon)
                     Esperar(b, trabajos + 1)
-                    vistos.Add(talon.Visible & "|" & (BotonesVacunoTests.Trabajos() > trabajos))
+                    vistos.Add(talon.Visible & "|" & (Base027.Trabajos() > trabajos))
                     p.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(id))
@@ -466,26 +466,19 @@ Public Class BotonesVacunoTests
         End Using
     End Sub
 
-    ' The jobs the default printer (CUPS-PDF) has completed.
-    Private Shared Function Trabajos() As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-    End Function
 
     ' The control clicked, with " sin imprimir" when the printer has not completed at least n more
     ' jobs (other sessions may print on the same queue meanwhile).
     Private Shared Function Impresos(b As Base027, f As Form, control As String, n As Integer) As String
-        Dim antes = Trabajos()
+        Dim antes = Base027.Trabajos()
         Base027.Clic(Base027.Ctl(f, control))
         Esperar(b, antes + n)
-        Return control & If(Trabajos() - antes >= n, "", " sin imprimir")
+        Return control & If(Base027.Trabajos() - antes >= n, "", " sin imprimir")
     End Function
 
     Private Shared Sub Esperar(b As Base027, trabajos As Integer)
         Dim fin = Now.AddSeconds(20)
-        Do While BotonesVacunoTests.Trabajos() < trabajos AndAlso Now < fin
+        Do While Base027.Trabajos() < trabajos AndAlso Now < fin
             Base027.Pausa(500)
         Loop
     End Sub

@@ -32,7 +32,7 @@ Public Class BotonesVariosTests
             b.Sql("INSERT INTO TB_TARIFAS (Empresa, Tarifa, Descripcion, DIVISA, CH_ACTIVA, TIPO_TARIFA) VALUES ('EMP1', 'HT1', 'Tarifa uno', 'EUR', 1, 'V')")
             b.Sql("INSERT INTO TB_TARIFAS (Empresa, Tarifa, Descripcion, DIVISA, CH_ACTIVA, TIPO_TARIFA) VALUES ('EMP1', 'HT2', 'Tarifa dos', 'EUR', 1, 'V')")
             b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='HTA'")
-            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('HTA', 'Paleta')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('HTA', 'Paleta hache')")
             b.Sql("INSERT INTO TB_TARIFA_LIN (Empresa, TARIFA, ARTICULO, Orden, Precio, DIVISA, FECHA_ALTA, PESO_MAYOR_A, UDS_MAYOR_A) VALUES ('EMP1', 'HT1', 'HTA', 1, 5, 'EUR', '2020-01-01', 0, 0)")
             ' Article HTB priced by operation from HTA's price; a back-up line of HTA.
             b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='HTB'")
@@ -47,7 +47,7 @@ Public Class BotonesVariosTests
             Elegir(b, "HT1")
             Base027.Clic(Base027.Ctl(f, "BTarifa"))
             Assert.Equal("HT1", Texto(f, "TTarifa"))
-            Elegir(b, "Paleta")
+            Elegir(b, "Paleta hache")
             Base027.Clic(Base027.Ctl(f, "BArticulo"))
             Assert.Equal("HTA", Texto(f, "TArticulo"))
             DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedIndex = 1

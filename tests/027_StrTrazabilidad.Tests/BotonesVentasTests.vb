@@ -133,13 +133,6 @@ Public Class BotonesVentasTests
         End Using
     End Sub
 
-    ' The jobs the default printer (CUPS-PDF "PDF") has completed.
-    Private Shared Function Trabajos() As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-    End Function
 
     <Fact>
     Public Sub Lista_CopiarEditarPrepararImprimirYCerrar()
@@ -167,13 +160,13 @@ Public Class BotonesVentasTests
             Assert.True(e IsNot Nothing AndAlso e._CodigoPedido = p(0) AndAlso CBool(Base027.Ctl(e, "_Preparar")), String.Join(" / ", b.Dialogos.Vistos))
             e.Close()
             ' The print button: the open order printed (direct print) on the default printer.
-            Dim antes = Trabajos()
+            Dim antes = Base027.Trabajos()
             DirectCast(Base027.Ctl(l, "TSB_Imprimir"), ToolStripSplitButton).PerformButtonClick()
             Dim fin = Now.AddSeconds(20)
-            Do While Trabajos() = antes AndAlso Now < fin
+            Do While Base027.Trabajos() = antes AndAlso Now < fin
                 Base027.Pausa(500)
             Loop
-            Assert.True(antes + 1 = Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(antes + 1 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
             ' Lista › Cerrar pantalla.
             Base027.Clic(Base027.Ctl(l, "CerrarPantallaToolStripMenuItem"))
             Assert.True(l.IsDisposed)

@@ -77,13 +77,6 @@ Public Class FacturacionTests
         b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('FraVCodImpresion', 'FRAV', '*', '*', '*')")
     End Sub
 
-    ' The jobs the default printer (CUPS-PDF "PDF") has completed.
-    Private Shared Function Trabajos() As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-    End Function
 
     <Fact>
     Public Sub ListaDeFacturas_AbreLaFacturaYLaImprime()
@@ -106,16 +99,16 @@ Public Class FacturacionTests
             Assert.Equal(2, DirectCast(Base027.Ctl(f, "LvLineas"), ListView).Items.Count)
             ' Printing asks to make it definitive (Yes), then sends it to the default printer.
             InformeFactura(b)
-            Dim antes = Trabajos()
+            Dim antes = Base027.Trabajos()
             b.Dialogos.Respuesta = DialogResult.Yes
             Base027.Clic(Base027.Ctl(f, "BImprimir"))
             Assert.Equal("D", b.Valor("SELECT ESTADO FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             Assert.Equal("1", b.Valor("SELECT N_IMPRESA FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             Dim fin = Now.AddSeconds(20)
-            Do While Trabajos() = antes AndAlso Now < fin
+            Do While Base027.Trabajos() = antes AndAlso Now < fin
                 Base027.Pausa(500)
             Loop
-            Assert.Equal(antes + 1, Trabajos())
+            Assert.Equal(antes + 1, Base027.Trabajos())
         End Using
     End Sub
 

@@ -127,7 +127,8 @@ Public Class MaestrosTests
     Public Sub Tarifas_NuevaTarifaYPrecio()
         Using b As New Base027
             b.Sql("DELETE FROM TB_TARIFA_LIN WHERE TARIFA='T9'")
-            b.Sql("DELETE FROM TB_TARIFAS WHERE TARIFA='T9'")
+            ' Only the new tariff in the list (other tests leave theirs), so it is the one in focus.
+            b.Sql("DELETE FROM TB_TARIFAS")
             b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='A903'")
             b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('A903','Lomo')")
             Dim f = b.Mostrar(New StrTrazabilidad.FTarifas)
