@@ -56,7 +56,7 @@ Namespace StrTrazabilidad
 
         ''' <summary>Recalcular pesos: each animal's net weights and the lot's totals rebuilt from the gross weights.</summary>
         Private Sub TSB_Pesos_Click(sender As Object, e As EventArgs) Handles TSB_Pesos.Click
-            For Each r As DataRow In _Sesion.Db.DataTable("SELECT Linea FROM MV_PartidasLin WHERE Id=" & z_Id, Nothing, "Table", False).Rows
+            For Each r As DataRow In ConsultaDT(_Sesion.Db, "SELECT Linea FROM MV_PartidasLin WHERE Id=@p0", z_Id).Rows
                 StrT.Doc.MatV.Partidas.ColocarPesos(z_Id, CInt(r(0)))
             Next
         End Sub
