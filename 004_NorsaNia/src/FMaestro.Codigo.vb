@@ -477,6 +477,10 @@ Partial Public Class FMaestro
         Close()
     End Sub
 
+    Private Sub BBI_Ocultar_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BBI_Ocultar.ItemClick
+        Hide()
+    End Sub
+
 #End Region
 
 #Region "Lista: copiar, imprimir, exportar"
@@ -893,12 +897,16 @@ Partial Public Class FMaestro
         _maestro.Conexion.SqlPredefinidas(_maestro.Base).WinPantallaMaestro(MdiParent, FiltroMaestro)
     End Sub
 
-    Private Sub BBI_CodigosAlternativos_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BBI_CodigosAlternativos.ItemClick
+    Private Sub BBI_CodigosAlternativos_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BBI_CodigosAlternativos.ItemClick, BBI_Equivalencias.ItemClick
         _maestro.Conexion.CodigosAlternativos.WinPantallaMaestro(MdiParent, FiltroMaestro)
     End Sub
 
     Private Sub BBI_DefinirListados_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BBI_DefinirListados.ItemClick
         If _maestro.Conexion.Listados IsNot Nothing Then _maestro.Conexion.Listados.WinPantallaListados("M_" & _maestro.NombreMaestro, MdiParent)
+    End Sub
+
+    Private Sub BBI_GestionCambios_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BBI_GestionCambios.ItemClick
+        _maestro.Conexion.GestionCambios.WinPantallaMaestro(MdiParent, "")
     End Sub
 
     Private Sub BBI_Log_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BBI_Log.ItemClick
