@@ -11,7 +11,8 @@ Public Class BotonesTercerosTests
     ' Third party H33A, a customer type, an agent, a sales tariff, a payment form, an invoicing
     ' type, a route, an agency (of another third party), a quality sheet, a country and a report.
     Private Shared Sub Datos(b As Base027)
-        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'H33%'")
+        ' Other tests' third parties that the list's filter "H33" would also show go too.
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE '%H33%' OR NOMBRE LIKE '%H33%'")
         b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION,NIF,AGENCIA) VALUES ('H33A','Carnes H33A','A','B0000000','Transportes H33'),('H33B','Otro H33B','A','',NULL)")
         b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='H33A'")
         b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H3C','H33A','01','Norte'),('H3C','H33A','02','Sur')")
