@@ -51,6 +51,12 @@ Public Class BotonesOfertasTests
             Dim l = Base027.Abierto("FDocs")
             Assert.NotNull(l)
             Assert.Equal(8, DirectCast(Base027.Ctl(l, "StrGrFecha"), StrControles.StrGrid).StrGr.RowCount)
+            ' A date cell takes keys (the grid passes its KeyDown on): Down on an empty one gives today.
+            Dim fechas = DirectCast(Base027.Ctl(l, "StrGrFecha"), StrControles.StrGrid).StrGr
+            fechas.CurrentCell = fechas(1, 7)
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(fechas, {New KeyEventArgs(Keys.Down)})
+            Assert.Equal(Format(Now, "d"), fechas(1, 7).Value & "")
+            fechas(1, 7).Value = Nothing
             Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
             Assert.True(ids.All(Function(i) Filas(l).Contains(i)), String.Join(" / ", Filas(l)) & " / " & String.Join(" / ", b.Dialogos.Vistos))
             ' Filtered by reference: only H2's offer.

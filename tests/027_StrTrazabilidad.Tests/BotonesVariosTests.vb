@@ -180,6 +180,11 @@ Public Class BotonesVariosTests
             b.Dialogos.Vistos.Clear()
             Base027.Clic(Base027.Ctl(r, "BArticulosImprimir"))
             Assert.True(b.Dialogos.Vistos.Count = 1, String.Join(" / ", b.Dialogos.Vistos))
+            ' A double click on a range opens its lines' tab (the grid passes its double click on).
+            Dim g = DirectCast(Base027.Ctl(r, "StrGrRangos"), StrControles.StrGrid).StrGr
+            g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(f) f.Cells(0).Value & "" = "HR1").Cells(0)
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {EventArgs.Empty})
+            Assert.Equal("HR1|1", Texto(r, "TRango") & "|" & DirectCast(Base027.Ctl(r, "TabC"), TabControl).SelectedIndex)
         End Using
     End Sub
 

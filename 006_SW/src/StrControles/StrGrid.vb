@@ -203,6 +203,8 @@ Public Class StrGrid
         AddHandler StrGr.UserDeletingRow, Sub(s, e) RaiseEvent UserDeletingRow(Me, e)
         AddHandler StrGr.CellTextChanged, Sub(s, e) RaiseEvent CellTextChanged(Me, e)
         AddHandler StrGr.KeyDownGrid, Sub(s, e) RaiseEvent KeyDownGrid(Me, e)
+        AddHandler StrGr.KeyDown, Sub(s, e) OnKeyDown(e)
+        AddHandler StrGr.DoubleClick, Sub(s, e) OnDoubleClick(e)
         AddHandler StrGr.RowsAdded, Sub(s, e) If PieActualizacionAutomatica Then ActualizarPie()
         AddHandler StrGr.RowsRemoved, Sub(s, e) If PieActualizacionAutomatica Then ActualizarPie()
     End Sub
