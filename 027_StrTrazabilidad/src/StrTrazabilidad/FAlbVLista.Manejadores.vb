@@ -62,20 +62,9 @@ Partial Public Class FAlbVLista
         _ST.Core.Empresa.Centros.WinPantallaSeleccionarCentro(TCentro, TCliente.Text, TTipo.Text, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Cliente, True, True, "C.COD_CENTRO,C.COD_TIPO,C.NOMBRE,C.DIRECCION,C.POBLACION")
     End Sub
 
-    Private Sub BAgente_Click(sender As Object, e As EventArgs) Handles BAgente.Click
-        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente, True)
-    End Sub
-
-    Private Sub BAgente2_Click(sender As Object, e As EventArgs) Handles BAgente2.Click
-        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente2, True)
-    End Sub
-
-    Private Sub BAgente3_Click(sender As Object, e As EventArgs) Handles BAgente3.Click
-        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente3, True)
-    End Sub
-
-    Private Sub BComercialInt_Click(sender As Object, e As EventArgs) Handles BComercialInt.Click
-        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TComercialInt, True)
+    ' Every agent "..." uses the agents' picker, each into its own box (BAgente2 → TAgente2, …).
+    Private Sub BAgente_Click(sender As Object, e As EventArgs) Handles BAgente.Click, BAgente2.Click, BAgente3.Click, BComercialInt.Click
+        _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(CType(Controls.Find("T" & CType(sender, Control).Name.Substring(1), True)(0), TextBox), True)
     End Sub
 
     Private Sub BRepart_Click(sender As Object, e As EventArgs) Handles BRepart.Click
@@ -86,45 +75,10 @@ Partial Public Class FAlbVLista
         _ST.Core.Empresa.Rutas.WinPantallaSeleccionar(TRutas, "{Codigo},{Nombre}", "", True, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
     End Sub
 
-    ' The date filters' calendars.
-    Private Sub BFEntregaIni_Click(sender As Object, e As EventArgs) Handles BFEntregaIni.Click
-        Util.MostrarCalendario(TFEntregaIni, "")
-    End Sub
-
-    Private Sub BFEntregaFin_Click(sender As Object, e As EventArgs) Handles BFEntregaFin.Click
-        Util.MostrarCalendario(TFEntregaFin, "")
-    End Sub
-
-    Private Sub BFPedidoIni_Click(sender As Object, e As EventArgs) Handles BFPedidoIni.Click
-        Util.MostrarCalendario(TFPedidoIni, "")
-    End Sub
-
-    Private Sub BFPedidoFin_Click(sender As Object, e As EventArgs) Handles BFPedidoFin.Click
-        Util.MostrarCalendario(TFPedidoFin, "")
-    End Sub
-
-    Private Sub BFCierreIni_Click(sender As Object, e As EventArgs) Handles BFCierreIni.Click
-        Util.MostrarCalendario(TFCierreIni, "")
-    End Sub
-
-    Private Sub BFCierreFin_Click(sender As Object, e As EventArgs) Handles BFCierreFin.Click
-        Util.MostrarCalendario(TFCierreFin, "")
-    End Sub
-
-    Private Sub BFConformacionIni_Click(sender As Object, e As EventArgs) Handles BFConformacionIni.Click
-        Util.MostrarCalendario(TFConformacionIni, "")
-    End Sub
-
-    Private Sub BFConformacionFin_Click(sender As Object, e As EventArgs) Handles BFConformacionFin.Click
-        Util.MostrarCalendario(TFConformacionFin, "")
-    End Sub
-
-    Private Sub BFExportacionIni_Click(sender As Object, e As EventArgs) Handles BFExportacionIni.Click
-        Util.MostrarCalendario(TFExportacionIni, "")
-    End Sub
-
-    Private Sub BFExportacionFin_Click(sender As Object, e As EventArgs) Handles BFExportacionFin.Click
-        Util.MostrarCalendario(TFExportacionFin, "")
+    ' The date filters' calendars, each into the box beside it (BFEntregaIni → TFEntregaIni, …).
+    Private Sub BFecha_Click(sender As Object, e As EventArgs) Handles BFEntregaIni.Click, BFEntregaFin.Click, BFPedidoIni.Click, BFPedidoFin.Click,
+        BFCierreIni.Click, BFCierreFin.Click, BFConformacionIni.Click, BFConformacionFin.Click, BFExportacionIni.Click, BFExportacionFin.Click
+        Util.MostrarCalendario(Controls.Find("T" & CType(sender, Control).Name.Substring(1), True)(0), "")
     End Sub
 
 End Class
