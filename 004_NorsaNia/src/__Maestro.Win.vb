@@ -16,12 +16,12 @@ Partial Public Class __Maestro
     End Function
 
     ''' <summary>
-    ''' The list screen of the master: the one already open (FormularioRecienCreado False) unless
-    ''' forzarReinicio, or a new one.
+    ''' The list screen of the master: the one already open with this filter (FormularioRecienCreado
+    ''' False) unless forzarReinicio, or a new one.
     ''' </summary>
     Public Overridable Function WinForm_Maestro(Optional formPadre As Form = Nothing, Optional filtro As String = "", Optional forzarReinicio As Boolean = False) As FMaestro
         If Not TienePermiso(Acciones.Ver) Then Throw New Exception("Sin permiso para ver " & NombreMaestro)
-        If _frmMaestro IsNot Nothing AndAlso Not _frmMaestro.IsDisposed AndAlso Not forzarReinicio Then
+        If _frmMaestro IsNot Nothing AndAlso Not _frmMaestro.IsDisposed AndAlso _frmMaestro.FiltroEditar = If(filtro, "") AndAlso Not forzarReinicio Then
             _frmMaestro.FormularioRecienCreado = False
             Return _frmMaestro
         End If

@@ -1,5 +1,5 @@
 ' A master's list screen: "Gestión de cambios" and "Equivalencias" (Info menu) open their lists;
-' "Ocultar" hides the screen, which the master shows again when asked for its list.
+' "Ocultar" hides the screen, which the master shows again when asked for its list with the same filter.
 Public Class BotonesTests
 
     Private Shared Function Item(f As FMaestro, nombre As String) As DevExpress.XtraBars.BarItem
@@ -29,7 +29,7 @@ Public Class BotonesTests
                 Assert.Equal("Cambiar el nombre", gc.StrGrid.DimeDT.Rows(0)("Asunto").ToString)
 
                 Item(f, "BBI_Equivalencias").PerformClick()
-                Dim eq As FMaestro = b.Cnx.CodigosAlternativos.WinForm_Maestro(padre, "")
+                Dim eq As FMaestro = b.Cnx.CodigosAlternativos.WinForm_Maestro(padre, "Maestro='Clientes'")
                 Assert.True(eq.Visible)
                 Dim dt As DataTable = eq.StrGrid.DimeDT
                 Assert.Equal(1, dt.Rows.Count)
@@ -42,6 +42,7 @@ Public Class BotonesTests
     Public Sub OcultarEscondeLaPantallaQueElMaestroVuelveAMostrar()
         Using b As New Base
             b.Clientes.Nuevo({"Codigo", "Nombre"}, {"C001", "Uno"})
+            b.Clientes.Nuevo({"Codigo", "Nombre"}, {"C002", "Dos"})
             Using padre As New Form With {.IsMdiContainer = True}
                 padre.Show()
                 Dim f As FMaestro = CType(b.Clientes.WinPantallaMaestro(padre, ""), FMaestro)
@@ -53,6 +54,10 @@ Public Class BotonesTests
                 Assert.Same(f, b.Clientes.WinPantallaMaestro(padre, ""))
                 Assert.True(f.Visible)
                 Assert.Equal("C001", f.DimeCodigoSeleccionado())
+                ' Asked with another filter, the list is a screen of its own showing what that filter keeps.
+                Dim f2 As FMaestro = CType(b.Clientes.WinPantallaMaestro(padre, "Codigo='C002'"), FMaestro)
+                Assert.NotSame(f, f2)
+                Assert.Equal("C002", f2.DimeCodigoSeleccionado())
             End Using
         End Using
     End Sub

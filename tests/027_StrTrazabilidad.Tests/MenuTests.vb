@@ -44,8 +44,8 @@ Public Class MenuTests
     Public Sub CerrarElPrograma_TerminaLaSesionDelUsuario()
         Using b As New Base027
             Dim f = b.Mostrar(New LorvaRa.FMain)
-            ' A session as a sign-in through the session's user screen starts it (S_Sesiones).
-            Dim id = b.ST.Core.SesionIniciar()
+            ' The program's start records the user's session (S_Sesiones).
+            Dim id = b.ST.Core.IdSesion
             Assert.True(id > 0)
             Assert.Equal("", SL.__DB.__A_Texto(b.ST.Core.dbComunes.DimeValorCampo("SELECT Hasta FROM S_Sesiones WHERE Id=" & id)))
             f.Close()

@@ -12,6 +12,7 @@ Namespace LorvaRa
             Try
                 _ST.FrmMain = Me
                 ModInicio.IniciarPrograma(_ST.ParametrosInicioPrograma.Skip(1).ToArray)
+                _ST.Core.SesionIniciar()
                 Text = My.Application.Info.Title & " - " & _ST.Core.Sistema.Empresa.Codigo
                 GenerarMenus(False)
                 RellenaDatosPie()
@@ -20,7 +21,7 @@ Namespace LorvaRa
             End Try
         End Sub
 
-        ''' <summary>Leaving the program ends the user's session as a change of user does: the user's last state is kept and the session's S_Sesiones row gets its end.</summary>
+        ''' <summary>Leaving the program ends the user's session (started in Load) as a change of user does: the user's last state is kept and the session's S_Sesiones row gets its end.</summary>
         Private Sub FMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
             Try
                 _ST.Seguridad.Usuario.GuardarUltimoEstado()
