@@ -56,8 +56,8 @@ Namespace StrTrazabilidad
         End Sub
 
         ''' <summary>The large-type data (shown instead of the touch grading with MatVOcultarClTactil) repeat ear tag, hair mark and farmer.</summary>
-        Private Sub LCrotal_TextChanged(sender As Object, e As EventArgs) Handles LCrotal.TextChanged, LPelo.TextChanged, LGanadero.TextChanged
-            LCrotalAmpliado.Text = LCrotal.Text : LPeloAmpliado.Text = LPelo.Text : LGanaderoAmpliado.Text = LGanadero.Text
+        Private Sub LCrotal_TextChanged(sender As Object, e As EventArgs) Handles LCrotal.TextChanged, LPelo.TextChanged, LGanadero.TextChanged, LTratante.TextChanged
+            LCrotalAmpliado.Text = LCrotal.Text : LPeloAmpliado.Text = LPelo.Text : LGanaderoAmpliado.Text = LGanadero.Text : LTratanteAmpliado.Text = LTratante.Text
         End Sub
 
         ''' <summary>Animales de la partida: graded / all of the lot in view.</summary>
@@ -76,8 +76,31 @@ Namespace StrTrazabilidad
             _ST.Core.Utilidades.Basculas.BasculaActual.LeerPeso(If(sender Is LMedia1 OrElse sender Is LNeto1, TBruto1, TBruto2), LPesoRecibido)
         End Sub
 
+        ''' <summary>NETO ANTES OREO (the net's caption), clicked, reads the scale as the net and BRUTO do.</summary>
+        Private Sub Label5_Click(sender As Object, e As EventArgs) Handles Label5.Click
+            _ST.Core.Utilidades.Basculas.BasculaActual.LeerPeso(TPesoBruto, LPesoRecibido)
+        End Sub
+
+        ''' <summary>Weighed in halves, the carcass's gross and tare are the sums of the halves'.</summary>
+        Private Sub LNeto1_TextChanged(sender As Object, e As EventArgs) Handles LNeto1.TextChanged, LNeto2.TextChanged
+            If Not ChMediasCanales.Checked Then Return
+            TPesoBruto.Text = Format(TBruto1.Text.A_Double + TBruto2.Text.A_Double, _ST.Core.FormatoPeso)
+            CoTara.Text = Format(CoTara1.Text.A_Double + CoTara2.Text.A_Double, _ST.Core.FormatoPeso)
+        End Sub
+
+        ''' <summary>Clasif. edad: the article of the age class chosen (MV_ClasifEdad.CodArticulo), where it names one.</summary>
+        Private Sub CoEdad_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoEdad.SelectedIndexChanged
+            Dim art As String = StrT.Doc.MatV.Clasificacion.Edad.DimeValorCampo(LTipoClasificacion.Text, CInt(Val(CoEdad.Text)), "CodArticulo")
+            If art <> "" AndAlso art <> TArticulo.Text Then TArticulo.Text = art : LArticulo.Text = _ST.Core.Empresa.Articulos.DimeNombre(art)
+        End Sub
+
+        ''' <summary>The counters of the status bar, clicked, are counted again.</summary>
+        Private Sub TSS_TotalHoy_Click(sender As Object, e As EventArgs) Handles TSS_TotalHoy.Click, TSL_TOTALHOY.Click, TSS_PteSacrificio.Click, TSL_PteSacrificio.Click, TSS_Sacrificados.Click, LSacrificados.Click, TSS_Pendiente.Click, LPendiente.Click
+            VerPendientes()
+        End Sub
+
         ''' <summary>Enter moves on to the next field of the grading, as the tare's Enter moves to the weight.</summary>
-        Private Sub TClasificacion_KeyDown(sender As Object, e As KeyEventArgs) Handles TClasificacion.KeyDown, ChPrecioAlzado.KeyDown, TPrecio.KeyDown, TImporte.KeyDown, CoClasificacionInternaForzada.KeyDown, ChEspecial.KeyDown
+        Private Sub TClasificacion_KeyDown(sender As Object, e As KeyEventArgs) Handles TClasificacion.KeyDown, TPesoBruto.KeyDown, ChPrecioAlzado.KeyDown, TPrecio.KeyDown, TImporte.KeyDown, CoClasificacionInternaForzada.KeyDown, ChEspecial.KeyDown
             If e.KeyCode = Keys.Enter Then SelectNextControl(DirectCast(sender, Control), True, True, True, True)
         End Sub
 
@@ -90,7 +113,7 @@ Namespace StrTrazabilidad
         End Sub
 
         ''' <summary>The underlined lot number opens the lot; the slaughter number, the animal's card.</summary>
-        Private Sub LId_Click(sender As Object, e As EventArgs) Handles LId.Click
+        Private Sub LId_Click(sender As Object, e As EventArgs) Handles LId.Click, LAnimalesPartida.Click
             If LId.Text <> "" Then StrT.Doc.MatV.Partidas.PantallaEditarPartida(LId.Text.A_Integer)
         End Sub
 

@@ -76,6 +76,17 @@ Namespace StrTrazabilidad
             StrT.Doc.MatV.Partidas.ListaElementos(z_Id, LV)
         End Sub
 
+        ''' <summary>Borrar: the animal chosen in the lines list, with its incidences, taken out of the lot once confirmed; the lot's totals follow.</summary>
+        Private Sub TSB_Borrar_Click(sender As Object, e As EventArgs) Handles TSB_Borrar.Click
+            If LV.SelectedItems.Count = 0 OrElse Not _ST.Core.Permisos.TienePermisos("Matanza_V_Partidas", True) Then Return
+            Dim linea As Integer = CInt(LV.SelectedItems(0).Text)
+            If MsgBox("¿Desea borrar el animal " & linea & " de la partida?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return
+            EjecutarParam(_Sesion.Db, "DELETE FROM MV_Incidencias WHERE Id=@p0 AND Linea=@p1", z_Id, linea)
+            EjecutarParam(_Sesion.Db, "DELETE FROM MV_PartidasLin WHERE Id=@p0 AND Linea=@p1", z_Id, linea)
+            StrT.Doc.MatV.Partidas.ColocarPesos(z_Id)
+            StrT.Doc.MatV.Partidas.ListaElementos(z_Id, LV)
+        End Sub
+
         Private Sub TSB_Incidencias_Click(sender As Object, e As EventArgs) Handles TSB_Incidencias.Click
             If LV.SelectedItems.Count > 0 Then StrT.Doc.MatV.Partidas.Linea.MostrarIncidencias(z_Id, CInt(LV.SelectedItems(0).Text))
         End Sub

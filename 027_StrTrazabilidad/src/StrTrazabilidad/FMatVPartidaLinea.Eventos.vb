@@ -61,6 +61,14 @@ Namespace StrTrazabilidad
             LMeses.Text = If(IsDate(TFechaNacimiento.Text) AndAlso StrT.Doc.MatV.Edad(CDate(TFechaNacimiento.Text), Today, dias, meses), meses & " meses", "")
         End Sub
 
+        ''' <summary>The age class of the animal's age, sex and country of birth, as the grading picks it (Edad.DimeLinea).</summary>
+        Private Sub LMeses_TextChanged(sender As Object, e As EventArgs) Handles LMeses.TextChanged, LSexoNombre.TextChanged
+            Dim dias, meses As Integer, cod As String = ""
+            If Not (IsDate(TFechaNacimiento.Text) AndAlso StrT.Doc.MatV.Edad(CDate(TFechaNacimiento.Text), Today, dias, meses)) Then Return
+            Dim lin As Integer = StrT.Doc.MatV.Clasificacion.Edad.DimeLinea("VACUNO", TSexo.Text, TPaisOri.Text, meses, dias, cod)
+            If lin <> 0 Then SW.Form.Control.Combo.Situar(CoClasifEdad, lin & "-" & cod)
+        End Sub
+
         Private Sub CoClasifEdad_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoClasifEdad.SelectedIndexChanged
             LClasifEdadNombre.Text = StrT.Doc.MatV.Clasificacion.Edad.DimeNombre("VACUNO", CInt(Val(CoClasifEdad.Text)))
         End Sub
@@ -129,7 +137,7 @@ Namespace StrTrazabilidad
         End Sub
 
         ''' <summary>Ganadero nacimiento / Ganadero crianza (underlined): the farmer's card.</summary>
-        Private Sub Label22_Click(sender As Object, e As EventArgs) Handles Label22.Click, Label20.Click
+        Private Sub Label22_Click(sender As Object, e As EventArgs) Handles Label22.Click, Label20.Click, LCodTerceroUltimaExpl.Click
             Dim cod As String = If(sender Is Label20, TCodTerceroNacimiento.Text, TCodTerceroUltimaExpl.Text)
             If cod <> "" AndAlso StrT.Datos.Terceros.PantallaEditar(cod) Then TCodTerceroNacimiento_Leave(Nothing, Nothing) : TCodTerceroUltimaExpl_Leave(Nothing, Nothing)
         End Sub

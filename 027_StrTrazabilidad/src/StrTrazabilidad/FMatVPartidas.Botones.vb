@@ -44,6 +44,17 @@ Namespace StrTrazabilidad
             RellenaLista()
         End Sub
 
+        ''' <summary>Desconformar: the lot in focus, or each lot chosen, from definitive back to en matanza.</summary>
+        Private Sub ActualDesconformarMenuItem_Click(sender As Object, e As EventArgs) Handles ActualDesconformarMenuItem.Click, DesconformarMenuItem.Click
+            Dim Ids = If(sender Is ActualDesconformarMenuItem, {IdActual().ToString}, StrT.Datos.Grid.Seleccion(_StrGrid))
+            If Ids Is Nothing Then Return
+            For Each Id In Ids
+                If StrT.Doc.MatV.Partidas.DimeValorCampo(CInt(Id), "Estado") <> "D" Then MsgBox("La partida " & Id & " no está DEFINITIVA") : Continue For
+                StrT.Doc.MatV.Partidas.PasarAMatanza(CInt(Id), sender Is ActualDesconformarMenuItem)
+            Next
+            RellenaLista()
+        End Sub
+
         ''' <summary>Anular: the lot in focus, or the lots chosen with one reason asked once.</summary>
         Private Sub AnularToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnularToolStripMenuItem.Click, AnularSeleccionMenuItem.Click
             Dim Ids = If(sender Is AnularToolStripMenuItem, {IdActual().ToString}, StrT.Datos.Grid.Seleccion(_StrGrid))

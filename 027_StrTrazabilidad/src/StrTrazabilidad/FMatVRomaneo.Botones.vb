@@ -49,6 +49,16 @@ Namespace StrTrazabilidad
             RellenaLv()
         End Sub
 
+        Private Sub ContadoresMenuItem_Click(sender As Object, e As EventArgs) Handles ContadoresMenuItem.Click
+            StrT.Datos.Contadores.Mostrar("MP")
+        End Sub
+
+        ''' <summary>Tabla de definición de precios: the grade prices (MV_Precios) of the classification type of the carcass in focus's article.</summary>
+        Private Sub TablaEvdebexPreciosMenuItem_Click(sender As Object, e As EventArgs) Handles TablaEvdebexPreciosMenuItem.Click
+            Dim dr As DataRow = _StrGrid?.FilaActual()
+            If dr IsNot Nothing Then StrT.Doc.MatV.Clasificacion.Tipos.PantallaEditarPrecios(_ST.Core.Empresa.Articulos.ValorCampo(dr("CodArticulo").ToString, "CLASIF_MATANZA", False).ToString)
+        End Sub
+
         Private Sub VerTrazabilidadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerTrazabilidadToolStripMenuItem.Click
             VerTrazabilidad(False)
         End Sub
