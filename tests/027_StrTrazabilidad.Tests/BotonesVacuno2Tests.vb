@@ -46,8 +46,7 @@ Public Class BotonesVacuno2Tests
     End Sub
 
     ' Grading (INICIAR:MATANZA:VACUNO:CLASIFICACION): the age class picked for a 30-month animal
-    ' brings its article; weighed in halves, the gross and tare are their sums; Intervenir canal is
-    ' off once held; the Pendiente counter, clicked, counts a new animal; with Solicitar nº de la
+    ' brings its article; weighed in halves, the gross and tare are their sums; the Pendiente counter, clicked, counts a new animal; with Solicitar nº de la
     ' canal, Grabar asks the number and brings that carcass; the age class is saved.
     <Fact>
     Public Sub Clasificacion_EdadArticulo_Medias_Intervenida_Contador_YSolicitarCanal()
@@ -64,7 +63,6 @@ Public Class BotonesVacuno2Tests
                         C(f, "TBruto2").Text = "160" : C(f, "CoTara2").Text = "2"
                         vista.Add(String.Join("|", {"TPesoBruto", "CoTara", "LPesoNeto"}.Select(Function(n) Double.Parse(C(f, n).Text))))
                         Base027.Clic(C(f, "BIntervenir"))
-                        vista.Add(C(f, "BIntervenir").Enabled.ToString)
                         Dim antes = CInt(Base027.Ctl(f, "LPendiente").Text)
                         b.Sql("INSERT INTO MV_PartidasLin (Id, Linea, Crotal, PorcOreo, OrdenMatanza, FechaMatanza) VALUES (" & id & ", 3, 'ES340000003', 2, 999003, '" & Today.ToString("yyyy-MM-dd") & "')")
                         Base027.Clic(Base027.Ctl(f, "LPendiente"))
@@ -73,11 +71,11 @@ Public Class BotonesVacuno2Tests
                         C(f, "TClasificacion").Text = "R3"
                         Responder(b, b.Valor("SELECT OrdenMatanza FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=1"))
                         Base027.Clic(C(f, "BGrabar"))
-                        vista.Add(C(f, "LCrotal").Text & "|" & C(f, "BIntervenir").Enabled)
+                        vista.Add(C(f, "LCrotal").Text)
                         f.Close()
                     End Sub
                 StrTrazabilidad.StrT.Doc.MatV.Clasificacion.PantallaClasificacion(Nothing)
-                Assert.True({"2-N|V34N|Novillo 34", "310|3|307", "False", "1", "ES340000001|False"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.True({"2-N|V34N|Novillo 34", "310|3|307", "1", "ES340000001"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Equal("V34N|N|2|310|3|1", b.Valor("SELECT CodArticulo || '|' || ClasifEdad || '|' || LinClasifEdad || '|' || CAST(PesoBruto AS INT) || '|' || CAST(Tara AS INT) || '|' || Intervenida FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=1"))
             Finally
                 b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE CodTercero LIKE 'H34%'")

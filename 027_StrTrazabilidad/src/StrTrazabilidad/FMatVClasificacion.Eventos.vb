@@ -98,11 +98,6 @@ Namespace StrTrazabilidad
             TFechaIntervencion.Text = Format(Now, "G") : LUsuarioIntervencion.Text = _ST.Usuario
         End Sub
 
-        ''' <summary>The line's flag (Intervenida), read as the animal's card reads it when its dates change: a carcass held and not released cannot be held again.</summary>
-        Private Sub TFechaIntervencion_EditValueChanged(sender As Object, e As EventArgs) Handles TFechaIntervencion.EditValueChanged, TFechaLiberacion.EditValueChanged
-            BIntervenir.Enabled = LId.Text = "" OrElse Not _Sesion.Db.A_Boolean(StrT.Doc.MatV.Partidas.Linea.DimeValorCampo(LId.Text.A_Integer, LLinea.Text.A_Integer, "Intervenida"))
-        End Sub
-
         ''' <summary>Etiquetas genéricas: the generic labels' run, as FMain's Ristra de etiquetas genéricas prints it.</summary>
         Private Sub EtiqToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EtiqToolStripMenuItem.Click
             _ST.Core.Empresa.Etiquetas.SacarRistraGenerica()
