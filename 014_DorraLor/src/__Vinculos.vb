@@ -172,7 +172,8 @@ Public Class __Vinculos
                 _Boton.ContextMenuStrip = _menuContextual
                 _Boton.Enabled = True
 
-                ' A click shows the same context menu that a right-click would open.
+                ' A click shows the same context menu that a right-click would open (once, however often the menu is loaded).
+                RemoveHandler _Boton.Click, AddressOf Me.MostrarMenu_Control
                 AddHandler _Boton.Click, AddressOf Me.MostrarMenu_Control
             End If
 

@@ -947,6 +947,15 @@ CREATE TABLE Mat_Tipos (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
+    TextoCheck1 varchar(50),
+    TextoCheck2 varchar(50),
+    TextoCheck3 varchar(50),
+    TextoCheck4 varchar(50),
+    TextoCheck5 varchar(50),
+    TextoCheck6 varchar(50),
+    TextoCheck7 varchar(50),
+    TextoCheck8 varchar(50),
+    TextoCheck9 varchar(50),
     PRIMARY KEY (Tipo)
 );
 
@@ -4303,7 +4312,16 @@ CREATE TABLE TB_MAQUILA (
     LoteMatanza varchar(50),
     PESO_DECOMISO decimal(18,4),
     OBS_DECOMISO varchar(255),
-    COD_PEDIDO varchar(20)
+    COD_PEDIDO varchar(20),
+    CHECK1 bit,
+    CHECK2 bit,
+    CHECK3 bit,
+    CHECK4 bit,
+    CHECK5 bit,
+    CHECK6 bit,
+    CHECK7 bit,
+    CHECK8 bit,
+    CHECK9 bit
 );
 
 CREATE TABLE TB_MAQ_INCIDENCIAS (
@@ -5655,6 +5673,19 @@ CREATE TABLE TB_VEHICULOS (
 CREATE TABLE TB_VIEWS (
     NOMBRE_TABLA varchar(100),
     NOMBRE_VIEW varchar(100)
+);
+
+-- The pig planning's links (FMatanzaPorcinoPlanificacion's __Vinculos), as UT_Vinculos.
+CREATE TABLE TB_VINCULOS (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Documento varchar(25),
+    Numero varchar(30),
+    Ruta text,
+    Tipo varchar(20),
+    Nombre varchar(50),
+    FechaCaducidad datetime,
+    FechaAnulacion datetime,
+    Orden int
 );
 
 CREATE TABLE UBICACION (

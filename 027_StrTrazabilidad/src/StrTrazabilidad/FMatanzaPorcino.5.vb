@@ -58,7 +58,8 @@ Namespace StrTrazabilidad
         ''' sender's name. For example, "Check3ToolStripMenuItem" becomes "3", and the column
         ''' written is CHECK3.
         ''' </summary>
-        Private Sub Check1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Check1ToolStripMenuItem.Click
+        Private Sub Check1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Check1ToolStripMenuItem.Click, Check2ToolStripMenuItem.Click, Check3ToolStripMenuItem.Click, Check4ToolStripMenuItem.Click,
+            Check5ToolStripMenuItem.Click, Check6ToolStripMenuItem.Click, Check7ToolStripMenuItem.Click, Check8ToolStripMenuItem.Click, Check9ToolStripMenuItem.Click
             If PuedoCambiarSeleccion() Then
                 Dim M As ToolStripMenuItem
                 M = sender
@@ -77,7 +78,7 @@ Namespace StrTrazabilidad
                         Datos.CambiarSeleccion(Seleccion(), _TablaMat, "CHECK" & N.ToString, "Marcar " & M.Text, True, "1", "", "ID", Me.LInfo)
                     Else
                         If R = "0" Then
-                            Datos.CambiarSeleccion(Seleccion(), _TablaMat, "CHECK" & N.ToString, "Desmarcar " & M.Text, True, "1", "", "ID", Me.LInfo)
+                            Datos.CambiarSeleccion(Seleccion(), _TablaMat, "CHECK" & N.ToString, "Desmarcar " & M.Text, True, "0", "", "ID", Me.LInfo)
                         Else
                             DarMensaje("Cancelado")
                         End If

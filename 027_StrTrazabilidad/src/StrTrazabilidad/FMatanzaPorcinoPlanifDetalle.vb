@@ -81,6 +81,8 @@ Public Class FMatanzaPorcinoPlanifDetalle
                 TRemo.Text = r(3).ToString
                 TUdsPrev.Text = r(4).ToString
                 TUdsReal.Text = r(5).ToString
+                ' The names of the detail's party and centre, as leaving their boxes shows them (Aceptar checks the party's).
+                _ClEvT.ColocaTercero(True)
 
                 Rellenar = True
                 Exit Function

@@ -474,7 +474,8 @@ Public Class FMatanzaPorcinoPlanificacion
         End Try
     End Function
 
-    Private Sub LV_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    ' The row in view loads its links into BVinculos (disabled with no row).
+    Private Sub LV_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles GridView1.FocusedRowChanged
         Try
             Dim CodDoc As String = DimeCodActual()
             If CodDoc <> "" Then

@@ -77,7 +77,56 @@ Partial Public Class FMatanzaPorcinoRegistrarPartida
     Private Sub TSB_DetalleNuevo_Click(sender As Object, e As EventArgs) Handles TSB_DetalleNuevo.Click
         If z_Proveedor = "" Then MsgBox("Grabe antes la partida") : Return
         Dim F As New FMatanzaPorcinoPlanifDetalle With {.z_Proveedor = z_Proveedor, .z_Fecha = z_Fecha, .z_Linea = z_Linea, .z_Detalle = 0}
-        F.ShowDialog()
+        If F.ShowDialog() = DialogResult.OK Then TSB_DetalleRehacerLista_Click(Nothing, Nothing)
+    End Sub
+
+    ' The details of the saved line (TB_MATANZA_PLANIFL) in the Líneas tab, with the layout the grid kept.
+    Private Sub TSB_DetalleRehacerLista_Click(sender As Object, e As EventArgs) Handles TSB_DetalleRehacerLista.Click
+        Try
+            _DsLineas = New DataSet
+            _DsLineas.Tables.Add(ConsultaDT(_Sesion.Db, "SELECT DETALLE Detalle,TERCERO Tercero,CENTRO Centro,GUIA Guia,REMO Remo,UDS_PREV UdsPrev,UDS_REAL UdsReal" &
+                                            " FROM TB_MATANZA_PLANIFL WHERE PROVEEDOR=@p0 AND FECHA=@p1 AND LINEA=@p2 ORDER BY DETALLE", z_Proveedor, z_Fecha.Date, z_Linea))
+            StrGrLineas.StrGr.DataSource = _DsLineas.Tables(0)
+            StrGrLineas.LeerLayout("")
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub TSB_DetalleCopiar_Click(sender As Object, e As EventArgs) Handles TSB_DetalleCopiar.Click
+        StrGrLineas.CopiarListado()
+    End Sub
+
+    ' The detail of the row in view, in FMatanzaPorcinoPlanifDetalle as Nuevo opens it.
+    Private Sub TSB_DetalleEditar_Click(sender As Object, e As EventArgs) Handles TSB_DetalleEditar.Click
+        If StrGrLineas.CurrentRow Is Nothing Then MsgBox("Seleccione registro") : Return
+        Dim F As New FMatanzaPorcinoPlanifDetalle With {.z_Proveedor = z_Proveedor, .z_Fecha = z_Fecha, .z_Linea = z_Linea, .z_Detalle = SL.__DB.__A_Integer(StrGrLineas.CurrentRow.Cells(0).Value)}
+        If F.ShowDialog() = DialogResult.OK Then TSB_DetalleRehacerLista_Click(Nothing, Nothing)
+    End Sub
+
+    Private Sub TSB_DetalleBorrrar_Click(sender As Object, e As EventArgs) Handles TSB_DetalleBorrrar.Click
+        Try
+            If StrGrLineas.CurrentRow Is Nothing Then MsgBox("Seleccione registro") : Return
+            Dim detalle = StrGrLineas.CurrentRow.Cells(0).Value
+            If MsgBox("¿Borrar el detalle " & detalle.ToString & "?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return
+            EjecutarParam(_Sesion.Db, "DELETE FROM TB_MATANZA_PLANIFL WHERE PROVEEDOR=@p0 AND FECHA=@p1 AND LINEA=@p2 AND DETALLE=@p3", z_Proveedor, z_Fecha.Date, z_Linea, detalle)
+            TSB_DetalleRehacerLista_Click(Nothing, Nothing)
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    ' A lot of the supplier (TB_MAQ_PARTIDAS), as the lot screen's "..." lists them.
+    Private Sub BPartida_Click(sender As Object, e As EventArgs) Handles BPartida.Click
+        If TTercero.Text.Trim = "" Then MsgBox("Escriba antes el código del tercero") : Return
+        Dim fila As DataRow = Nothing
+        DorraLor.XtraGridManager.MostrarGrid_Seleccion("Seleccione la PARTIDA del TERCERO", ConsultaDT(_Sesion.Db, "SELECT PARTIDA Partida,NOMBRE Nombre,FECHA Fecha FROM TB_MAQ_PARTIDAS WHERE COD_TERCERO=@p0 ORDER BY FECHA DESC", TTercero.Text.Trim), "", False, "", "", False, fila)
+        If fila IsNot Nothing Then TPartida.Text = fila(0) & ""
+    End Sub
+
+    ' Keeps the lines grid's layout, which Rehacer lista reads again (as FKJ's grid).
+    Private Sub FMatanzaPorcinoRegistrarPartida_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        StrGrLineas.GuardarLayout("")
     End Sub
 
     ' The print format in the report designer, for administrators, as XF_Escandallo's Modificar formato does.
