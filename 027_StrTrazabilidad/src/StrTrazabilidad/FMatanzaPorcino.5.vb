@@ -58,8 +58,7 @@ Namespace StrTrazabilidad
         ''' sender's name. For example, "Check3ToolStripMenuItem" becomes "3", and the column
         ''' written is CHECK3.
         ''' </summary>
-        Private Sub Check1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Check1ToolStripMenuItem.Click, Check2ToolStripMenuItem.Click, Check3ToolStripMenuItem.Click, Check4ToolStripMenuItem.Click,
-            Check5ToolStripMenuItem.Click, Check6ToolStripMenuItem.Click, Check7ToolStripMenuItem.Click, Check8ToolStripMenuItem.Click, Check9ToolStripMenuItem.Click
+        Private Sub Check1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Check1ToolStripMenuItem.Click, Check2ToolStripMenuItem.Click, Check3ToolStripMenuItem.Click, Check4ToolStripMenuItem.Click, Check5ToolStripMenuItem.Click, Check6ToolStripMenuItem.Click, Check7ToolStripMenuItem.Click, Check8ToolStripMenuItem.Click, Check9ToolStripMenuItem.Click
             If PuedoCambiarSeleccion() Then
                 Dim M As ToolStripMenuItem
                 M = sender
