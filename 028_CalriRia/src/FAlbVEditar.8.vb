@@ -369,6 +369,11 @@ Partial Public Class FAlbVEditar
 
     End Sub
 
+    ' The payment terms (TB_FPAGO), as the reception note's picker; a choice moves on to the payment day.
+    Private Sub BFPago_Click(sender As Object, e As EventArgs) Handles BFPago.Click
+        If _core.Utilidades.Seleccionar(TFPago, "FORMA_PAGO,DESCRIPCION", "TB_FPAGO", "FORMA_PAGO,DESCRIPCION", "", "FORMA_PAGO", "Seleccione forma de pago") <> "" Then TDiaPago.Focus() Else TFPago.Focus()
+    End Sub
+
     Private Sub TTransporte_TextChanged(sender As Object, e As EventArgs) Handles TTransporte.TextChanged
 
         LTransportista.Text = _core.Empresa.Terceros.DimeNombre(TTransporte.Text)

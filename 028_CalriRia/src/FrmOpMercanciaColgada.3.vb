@@ -127,6 +127,19 @@ Partial Public Class FrmOpMercanciaColgada
 			SW.Util.MostrarError(ex)
 		End Try
 	End Sub
+	' Shown while the weight is taken from the reception: the IDs scanned into the list (FrmOpIds)
+	' go one by one as a scan with Enter does, and each one found is saved with its own weight.
+	Private Sub BIds_Click(sender As Object, e As EventArgs) Handles BIds.Click
+		Dim FLista As New FrmOpIds
+		If FLista.ShowDialog() <> Windows.Forms.DialogResult.OK Then Return
+		For Each IdLista As String In FLista.Lista.Items
+			TId.Text = IdLista
+			Dim IdBuscar As String = DimeID(IdLista)
+			If ColocaDatosPeso(IdBuscar) AndAlso ProcesarId(IdBuscar) AndAlso TId.Text <> "" Then BGrabar_Click(BGrabar, EventArgs.Empty)
+		Next
+		TId.Text = ""
+		TId.Focus()
+	End Sub
 	Private Sub PictF4_Click(sender As Object, e As EventArgs) Handles LCodArticulo.Click, LNumLinea.Click, LNombreArticulo.Click
 		SeleccionarArticulo()
 	End Sub

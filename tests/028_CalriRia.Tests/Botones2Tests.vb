@@ -1,0 +1,78 @@
+' Buttons of 028's screens that had no handler: clicked as the user does.
+Public Class Botones2Tests
+
+    Private Shared Function Texto(f As Object, nombre As String) As String
+        Return DirectCast(Base.Ctl(f, nombre), Control).Text
+    End Function
+
+    <Fact>
+    Public Sub AlbaranDeVenta_ElBotonDeFormaDePagoEligeUnaDeLaTabla()
+        Using b As New Base
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='CLI'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, SERIE_ALBARAN) VALUES ('CLI', 'Clientes', 'A')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='C1'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('C1', 'Carnes Uno', 'CLI', 'A')")
+            b.Sql("DELETE FROM TB_FPAGO WHERE FORMA_PAGO LIKE 'H34C%'")
+            b.Sql("INSERT INTO TB_FPAGO (FORMA_PAGO, DESCRIPCION) VALUES ('H34C30', 'Recibo a 30 días')")
+            b.Sql("INSERT INTO TB_FPAGO (FORMA_PAGO, DESCRIPCION) VALUES ('H34C60', 'Recibo a 60 días')")
+            Dim f = b.Mostrar(New FAlbVEditar(b.Core) With {._CodigoPedido = "", ._CodTercero = "C1", ._CodCentro = "", ._TipoTercero = "CLI", ._EsPedido = False, ._EsAlbaranDirecto = True})
+            ' The user filters the list on "60 días" and accepts.
+            Dim titulo = ""
+            b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                    titulo = s.Text
+                                                    DirectCast(Base.Ctl(s, "TFiltro"), Control).Text = "60 días"
+                                                    Base.Llamar(s, "Aceptar")
+                                                    s.DialogResult = DialogResult.OK
+                                                End Sub
+            Base.Clic(Base.Ctl(f, "BFPago"))
+            Dim fin = Now.AddSeconds(5)
+            Do While Texto(f, "TFPago") = "" AndAlso Now < fin
+                Base.Pausa(100)
+            Loop
+            Assert.Equal("Seleccione forma de pago", titulo)
+            Assert.Equal("H34C60", Texto(f, "TFPago"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MercanciaColgada_ElBotonIDsPasaCadaIdDeLaListaConElPesoDeSuRecepcion()
+        Using b As New Base
+            Dim tabla = b.Core.Empresa.ProduccionElementos.Tabla
+            b.Sql("DELETE FROM " & tabla & " WHERE ID IN ('H34C00001','H34C00009')")
+            b.Sql("INSERT INTO " & tabla & " (ID, COD_ARTICULO, PESO_BRUTO, TARA) VALUES ('H34C00001', 'A1', 100, 10)")
+            Dim f = b.Mostrar(New FrmOpMercanciaColgada(b.Core, False, ""))
+            ' "Tomar el peso de la recepción" is on: the IDs button is shown.
+            Assert.True(DirectCast(Base.Ctl(f, "BIds"), Control).Visible)
+            ' The user scans a known ID and an unknown one into the list and accepts.
+            b.Dialogos.Acciones("FrmOpIds") = Sub(w)
+                                                  Dim lista = DirectCast(Base.Ctl(w, "Lista"), ListBox)
+                                                  lista.Items.Add("H34C00001")
+                                                  lista.Items.Add("H34C00009")
+                                                  Base.Llamar(w, "PulsarAceptar")
+                                              End Sub
+            Base.Clic(Base.Ctl(f, "BIds"))
+            Dim fin = Now.AddSeconds(10)
+            Do While Not b.Dialogos.Vistos.Any(Function(v) v.Contains("H34C00009")) AndAlso Now < fin
+                Base.Pausa(100)
+            Loop
+            ' The known one reached the visor with its reception net (100 - 10) and was taken to saving,
+            ' which asks for the order; the unknown one is reported.
+            Dim visor = DirectCast(Base.Ctl(f, "Visor1"), StrVisor)
+            Assert.Equal(90D, CDec(visor.Logistica.PesoNeto))
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Id no encontrado") AndAlso v.Contains("H34C00009"))
+            Assert.Equal("", Texto(f, "TId"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MensajeSiNo_SusBotonesResponden()
+        Using b As New Base
+            ' Sí and No answer through their DialogResult (set in the designer and for the question).
+            b.Dialogos.Acciones("FrmOk") = Sub(w) Base.Clic(Base.Ctl(w, "BNo"))
+            Assert.False(b.Core.Utilidades.W_SiNo("¿Seguir?"))
+            b.Dialogos.Acciones("FrmOk") = Sub(w) Base.Clic(Base.Ctl(w, "BAceptar"))
+            Assert.True(b.Core.Utilidades.W_SiNo("¿Seguir?"))
+        End Using
+    End Sub
+
+End Class
