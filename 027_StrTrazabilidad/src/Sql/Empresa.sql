@@ -4775,7 +4775,9 @@ CREATE TABLE TB_PEDIDOS (
     IVA_PTS decimal(18,4),
     RE_PTS decimal(18,4),
     TOTAL_PTS decimal(18,4),
-    TOTAL_KG_SERV decimal(18,4)
+    TOTAL_KG_SERV decimal(18,4),
+    -- The customer's risk check sums the closed notes not yet passed to the fiscal books by this flag (AlbVCampoRiesgo's default).
+    CH_EXP_SIGES bit
 );
 
 CREATE TABLE TB_PED_ENVASES (
@@ -5443,6 +5445,32 @@ CREATE TABLE TB_TERCEROS_CEA (
     COD_TERCERO varchar(20),
     NIF varchar(20),
     CEA varchar(50)
+);
+
+-- The zones, Nielsen zones, sectors and markets of FMain's Localización menu, that the third
+-- party's and centre's "..." pick (their code is the third party's column of the same name).
+CREATE TABLE TB_ZONAS (
+    COD_ZONA varchar(20) NOT NULL,
+    NOMBRE varchar(100),
+    PRIMARY KEY (COD_ZONA)
+);
+
+CREATE TABLE TB_ZONAS_NIELSEN (
+    ZONA_NIELSEN varchar(20) NOT NULL,
+    NOMBRE varchar(100),
+    PRIMARY KEY (ZONA_NIELSEN)
+);
+
+CREATE TABLE TB_SECTORES (
+    SECTOR varchar(20) NOT NULL,
+    NOMBRE varchar(100),
+    PRIMARY KEY (SECTOR)
+);
+
+CREATE TABLE TB_MERCADOS (
+    MERCADO varchar(20) NOT NULL,
+    NOMBRE varchar(100),
+    PRIMARY KEY (MERCADO)
 );
 
 CREATE TABLE TB_TERC_CONTACTOS (

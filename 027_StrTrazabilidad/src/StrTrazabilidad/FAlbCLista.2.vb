@@ -73,7 +73,7 @@ Partial Class FAlbCLista
             StrT.Utilidades.Filtros.RellenaCombo(CoFiltroArticulos, StrT.Utilidades.Filtros.Tablas.Articulos, True)
             '
             Dim NuevoListado As New Listado(ModGlobal._ST.Core.Herramientas.Listados, CoLista, Tipos.Cabecera, InformesMenuItem, AddressOf CorrigeSqlListado, NorsaNia.__Listados.TiposMenus.Normal, False)
-            Dim NuevoListadoLin As New Listado(ModGlobal._ST.Core.Herramientas.Listados, CoListaLin, Tipos.Linea, InformesMenuItem, AddressOf CorrigeSqlListado, NorsaNia.__Listados.TiposMenus.Normal, False)
+            Dim NuevoListadoLin As New Listado(ModGlobal._ST.Core.Herramientas.Listados, CoListaLin, Tipos.Linea, InformesLinMenuItem, AddressOf CorrigeSqlListado, NorsaNia.__Listados.TiposMenus.Normal, False)
             '
             CoAprobacion.Items.Add("Pendientes")
             CoAprobacion.Items.Add("Aprobados")

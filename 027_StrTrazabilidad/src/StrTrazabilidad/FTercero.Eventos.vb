@@ -21,6 +21,35 @@ Namespace StrTrazabilidad
             ClNexus.PantallaCarteraTercero(_CodTercero, "C.COBPAG='C' AND C.RECIBIR='T'", "Pendiente recibir")
         End Sub
 
+        ' The "..." of the a3ERP risk shows the customer's risk (credit granted, invoices and notes pending), as the list's Riesgo does.
+        Private Sub BNexusRiesgo_Click(sender As Object, e As EventArgs) Handles BNexusRiesgo.Click
+            _ST.Core.Empresa.Clientes.ComprobarRiesgoCliente(_CodTercero, True)
+        End Sub
+
+        ' Info of each accounts group: the accounts the third party takes as customer / supplier (its own, else its type's).
+        Private Sub BInfo_Click(sender As Object, e As EventArgs) Handles BInfoC.Click, BInfoP.Click
+            Dim c(10) As String, Nombres() As String
+            If sender Is BInfoC Then
+                StrT.Datos.Terceros.DimeCuentasCliente(_CodTercero, TTipoCliente.Text, c(0), c(1), c(2), c(3), c(4), c(5), c(6), c(7), c(8), c(9), c(10))
+                Nombres = {"Cliente", "Ventas", "Abonos", "Efectos cartera", "Efectos descontados", "Anticipos", "Provisión", "Pagos a cuenta", "IRPF", "IRPF alquiler"}
+            Else
+                StrT.Datos.Terceros.DimeCuentasProveedor(_CodTercero, TTipoP.Text, c(0), c(1), c(2), c(3), c(4), c(5), c(6), c(7))
+                Nombres = {"Proveedor", "Compras", "Abonos", "Efectos a pagar", "Anticipos", "IRPF", "IRPF alquiler"}
+            End If
+            MsgBox(String.Join(vbCrLf, Nombres.Select(Function(n, i) n & ": " & c(i))), MsgBoxStyle.Information, CType(sender, Control).Parent.Text)
+        End Sub
+
+        ' CEA: the third party's farm codes (TB_TERCEROS_CEA, where the farm look-up finds them), to add, edit or delete.
+        Private Sub BCea_Click(sender As Object, e As EventArgs) Handles BCea.Click
+            Dim F As New SW.FGrDatos
+            F.MostrarLista(_Sesion.Db, "SELECT CEA,NIF,COD_TERCERO FROM TB_TERCEROS_CEA WHERE COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(_CodTercero & ""), "CEA de " & _CodTercero, False, True, True, False, False, Nothing)
+        End Sub
+
+        ' Zone, Nielsen zone, sector and market: a code of the tables the Localización menu defines.
+        Private Sub BLocalizacion_Click(sender As Object, e As EventArgs) Handles BZona.Click, BZonaNielsen.Click, BSector.Click, BMercado.Click
+            StrT.Datos.Localizacion.Seleccionar(CType(sender, Control))
+        End Sub
+
         ' The "..." of the card pick the code of the box beside them, as the same boxes of the lists and documents do.
         Private Sub BTipoCliente_Click(sender As Object, e As EventArgs) Handles BTipoCliente.Click
             _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(TTipoCliente, False, "C")

@@ -61,9 +61,13 @@ Namespace StrTrazabilidad
             Close()
         End Sub
 
-        Private Sub BCentroCoste_Click(sender As Object, e As EventArgs) Handles BCentroCoste.Click, BCentroCoste3.Click, BCentroCostePro.Click, BCentroCostePro2.Click, BCentroCostePro3.Click
+        Private Sub BCentroCoste_Click(sender As Object, e As EventArgs) Handles BCentroCoste.Click, BCentroCoste2.Click, BCentroCoste3.Click, BCentroCostePro.Click, BCentroCostePro2.Click, BCentroCostePro3.Click
             Dim t As Control = Controls.Find("T" & CType(sender, Control).Name.Substring(1), True).FirstOrDefault
             If t IsNot Nothing Then _ST.Core.Empresa.CentrosCoste.WinPantallaSeleccionar(t, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+        End Sub
+
+        Private Sub BLocalizacion_Click(sender As Object, e As EventArgs) Handles BZona.Click, BZonaNielsen.Click
+            StrT.Datos.Localizacion.Seleccionar(CType(sender, Control))
         End Sub
 
         Private Sub BFmt_Click(sender As Object, e As EventArgs) Handles BFmtAlbV.Click, BFmtAlbVII.Click, BFmtFraV.Click, BFmtTarifa.Click

@@ -102,6 +102,12 @@ Namespace StrTrazabilidad
             End Try
         End Sub
 
+        ' Clasificación de tipos de terceros: every type with its classification (CLASIFICACION), to edit it.
+        Private Sub ClasificacionTiposTercerosMenuItem_Click(sender As Object, e As EventArgs) Handles ClasificacionTiposTercerosMenuItem.Click
+            Dim F As New SW.FGrDatos
+            F.MostrarLista(_Sesion.Db, "SELECT COD_TIPO_TERCERO,DS_TIPO,TIPO,CLASIFICACION FROM TB_TIPOS_TERCERO ORDER BY CLASIFICACION,COD_TIPO_TERCERO", "Clasificación de tipos de terceros", False, True, True, False, False, Nothing)
+        End Sub
+
         Private Sub MaestroDeTercerosMenuItem_Click(sender As Object, e As EventArgs) Handles MaestroDeTercerosMenuItem.Click
             _ST.Core.Empresa.Terceros.WinPantallaMaestro(MdiParent, "")
         End Sub

@@ -262,6 +262,16 @@ Partial Public Class Datos
             End Try
         End Function
 
+        ''' <summary>
+        ''' The "..." of a third party's or centre's zone, Nielsen zone, sector or market (BZona → TZona, …):
+        ''' a code of the table the Localización menu defines, into the box beside it.
+        ''' </summary>
+        Public Shared Function Seleccionar(Boton As Control) As String
+            Dim n As String = Boton.Name.Substring(1)
+            Dim Tabla As String = If(n = "Zona", "TB_ZONAS", If(n = "ZonaNielsen", "TB_ZONAS_NIELSEN", If(n = "Sector", "TB_SECTORES", "TB_MERCADOS")))
+            Return _ST.Core.Utilidades.Seleccionar(Boton.FindForm.Controls.Find("T" & n, True).FirstOrDefault, "SELECT * FROM " & Tabla, "Seleccione " & n.ToLower)
+        End Function
+
     End Class
 
     Public Class Personal
