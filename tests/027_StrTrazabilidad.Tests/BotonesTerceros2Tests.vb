@@ -3,14 +3,14 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' <summary>
 ''' The buttons of the third party's card (FTercero) and its centre's card (FTercerosCentro), the
 ''' third parties' list (FTercerosLista) and the purchase list (FAlbCLista) joined in this pass:
-''' the zone, Nielsen zone, sector and market pickers, the CEA codes, the accounts' Info, the a3ERP
+''' the zone, Nielsen zone, sector and market pickers, the accounts' Info, the a3ERP
 ''' risk, the centre's second cost centre, the classification of the third party types and the
 ''' purchase list's lines tab.
 ''' </summary>
 Public Class BotonesTerceros2Tests
 
     ' Third party H34A (customer type H4C with its accounts, supplier type H4P), its centre 01, its
-    ' credit, two CEA codes, and a zone, Nielsen zone, sector, market and cost centre to pick.
+    ' credit, and a zone, Nielsen zone, sector, market and cost centre to pick.
     Private Shared Sub Datos(b As Base027)
         b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H34A'")
         b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION,COD_TIPO_DEFECTO,COD_TIPO_P,CUENTA_VENTAS) VALUES ('H34A','Carnes H34A','A','H4C','H4P','7000099')")
@@ -21,8 +21,6 @@ Public Class BotonesTerceros2Tests
               "('H4C','Clientes H4','C','H4MAYORISTA','4300001','7000001',NULL,NULL),('H4P','Proveedores H4','P','H4GANADERO',NULL,NULL,'4000001','6000001')")
         b.Sql("DELETE FROM TB_CREDITOS WHERE COD_TERCERO='H34A'")
         b.Sql("INSERT INTO TB_CREDITOS (EMPRESA,COD_TERCERO,IMP_CONCEDIDO,TOTAL_RIESGO) VALUES ('" & b.ST.Core.Sistema.Empresa.Codigo & "','H34A',5000,0)")
-        b.Sql("DELETE FROM TB_TERCEROS_CEA WHERE COD_TERCERO='H34A'")
-        b.Sql("INSERT INTO TB_TERCEROS_CEA (COD_TERCERO,NIF,CEA) VALUES ('H34A','B34','ES340001'),('H34A','B34','ES340002')")
         b.Sql("DELETE FROM TB_ZONAS WHERE COD_ZONA='H4Z'") : b.Sql("INSERT INTO TB_ZONAS (COD_ZONA,NOMBRE) VALUES ('H4Z','Zona H4')")
         b.Sql("DELETE FROM TB_ZONAS_NIELSEN WHERE ZONA_NIELSEN='H4N'") : b.Sql("INSERT INTO TB_ZONAS_NIELSEN (ZONA_NIELSEN,NOMBRE) VALUES ('H4N','Nielsen H4')")
         b.Sql("DELETE FROM TB_SECTORES WHERE SECTOR='H4S'") : b.Sql("INSERT INTO TB_SECTORES (SECTOR,NOMBRE) VALUES ('H4S','Sector H4')")
@@ -68,14 +66,13 @@ Public Class BotonesTerceros2Tests
         End Using
     End Sub
 
-    ' CEA lists the third party's farm codes; each Info shows the accounts it takes (its own sales
+    ' Each Info shows the accounts it takes (its own sales
     ' account over its type's); the a3ERP risk's "..." shows its credit.
     <Fact>
-    Public Sub Ficha_CeaCuentasYRiesgo()
+    Public Sub Ficha_CuentasYRiesgo()
         Using b As New Base027
             Datos(b)
             Dim f = b.Mostrar(New StrTrazabilidad.FTercero With {._CodTercero = "H34A"})
-            Assert.Equal("CEA de H34A: ES340001,ES340002", Filas(b, Base027.Ctl(f, "BCea")))
             Base027.Clic(Base027.Ctl(f, "BInfoC"))
             Base027.Clic(Base027.Ctl(f, "BInfoP"))
             Base027.Clic(Base027.Ctl(f, "BNexusRiesgo"))

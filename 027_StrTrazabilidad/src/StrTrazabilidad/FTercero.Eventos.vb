@@ -39,12 +39,6 @@ Namespace StrTrazabilidad
             MsgBox(String.Join(vbCrLf, Nombres.Select(Function(n, i) n & ": " & c(i))), MsgBoxStyle.Information, CType(sender, Control).Parent.Text)
         End Sub
 
-        ' CEA: the third party's farm codes (TB_TERCEROS_CEA, where the farm look-up finds them), to add, edit or delete.
-        Private Sub BCea_Click(sender As Object, e As EventArgs) Handles BCea.Click
-            Dim F As New SW.FGrDatos
-            F.MostrarLista(_Sesion.Db, "SELECT CEA,NIF,COD_TERCERO FROM TB_TERCEROS_CEA WHERE COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(_CodTercero & ""), "CEA de " & _CodTercero, False, True, True, False, False, Nothing)
-        End Sub
-
         ' Zone, Nielsen zone, sector and market: a code of the tables the Localización menu defines.
         Private Sub BLocalizacion_Click(sender As Object, e As EventArgs) Handles BZona.Click, BZonaNielsen.Click, BSector.Click, BMercado.Click
             StrT.Datos.Localizacion.Seleccionar(CType(sender, Control))
