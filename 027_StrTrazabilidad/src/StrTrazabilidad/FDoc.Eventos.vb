@@ -246,5 +246,70 @@ Partial Public Class FDoc
         LCentroNombre.Text = NombreCentro
     End Sub
 
+    ''' <summary>
+    ''' Imprimir prints the offer (saved first) in the format of the box beside it ("(Defecto)": OFEC or
+    ''' OFEV) through StrT.Doc, as the offers list prints it, on the printer that Impresora chose; Vista
+    ''' previa shows it; Modificar formato opens that format in the report designer.
+    ''' </summary>
+    Private Sub ImprimirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirToolStripMenuItem.Click, TSB_Imprimir.ButtonClick, VistaPreviaToolStripMenuItem.Click
+        If Not Grabar() Then Exit Sub
+        Dim Conf As DrameZa.ControlImpresion.ConfiguracionImpresion = Nothing
+        Conf.VistaPrevia = sender Is VistaPreviaToolStripMenuItem
+        Conf.Formato = TST_FormatoImpresion.Text
+        If _Impresora IsNot Nothing Then Conf.Impresora = _Impresora.PrinterName
+        Doc.Imprimir(z_Doc.Tipo, z_Doc.Id, Conf)
+    End Sub
+
+    Private Sub ImpresoraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImpresoraToolStripMenuItem.Click
+        If _Impresora Is Nothing Then _Impresora = New System.Drawing.Printing.PrinterSettings
+        SW.Impresora.Mostrar(_Impresora)
+    End Sub
+
+    Private Sub ModificarFormatoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificarFormatoToolStripMenuItem.Click
+        StrT.Informes.Iniciar(If(TST_FormatoImpresion.Text = "(Defecto)", If(_EsCompra, "OFEC", "OFEV"), TST_FormatoImpresion.Text), MdiParent)
+    End Sub
+
+    ''' <summary>Calcular saves the offer, works out its lines, VAT summary and totals and shows the totals in euros.</summary>
+    Private Sub TSB_Calcular_Click(sender As Object, e As EventArgs) Handles TSB_Calcular.Click
+        If Not Grabar() OrElse Not z_Doc.Calcular() Then Exit Sub
+        LBaseEur.Text = z_Doc.ValorCampoCabecera("ImpBaseEur", "0.00", True)
+        LIvaEur.Text = z_Doc.ValorCampoCabecera("ImpIvaEur", "0.00")
+        LReEur.Text = z_Doc.ValorCampoCabecera("ImpReEur", "0.00")
+        LIrpfEur.Text = z_Doc.ValorCampoCabecera("ImpIrpfEur", "0.00")
+        LTotalEur.Text = z_Doc.ValorCampoCabecera("ImpTotalEur", "0.00")
+    End Sub
+
+    ''' <summary>The totals in euros repeated in the status bar (and the total in the header's box).</summary>
+    Private Sub LBaseEur_TextChanged(sender As Object, e As EventArgs) Handles LBaseEur.TextChanged, LIvaEur.TextChanged, LReEur.TextChanged, LIrpfEur.TextChanged, LTotalEur.TextChanged
+        TSL_Base.Text = LBaseEur.Text : TSL_Iva.Text = LIvaEur.Text : TSL_Re.Text = LReEur.Text : TSL_Irpf.Text = LIrpfEur.Text : TSL_Total.Text = LTotalEur.Text
+        LTotalEurCab.Text = LTotalEur.Text & " €"
+    End Sub
+
+    ''' <summary>
+    ''' Entering a line: with "Preguntar precio si es cero" the line left (an article at price 0) asks
+    ''' for its price; with "Visualizar siempre el último precio" the line's article's last price for
+    ''' the centre and for the third party shows beside Últimos precios (as its tooltip says).
+    ''' </summary>
+    Private _FilaAnterior As Integer = -1
+
+    Private Sub StrGrLineas_RowEnter(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles StrGrLineas.RowEnter, StrGrLineas.CellEndEdit
+        If _Rellenando Then Exit Sub
+        Dim g = StrGrLineas.StrGr
+        If LinPreguntarPrecioSiEsCeroMenuItem.Checked AndAlso _FilaAnterior >= 0 AndAlso _FilaAnterior <> e.RowIndex AndAlso _FilaAnterior < g.RowCount Then
+            With g.Rows(_FilaAnterior)
+                If Not .IsNewRow AndAlso If(.Cells(_ColCodigo).Value, "").ToString <> "" AndAlso Val(If(.Cells(_ColPrecio).Value, "").ToString) = 0 Then
+                    Dim r As String = InputBox("Precio de " & .Cells(_ColCodigo).Value.ToString, "Precio a cero")
+                    If IsNumeric(r) Then .Cells(_ColPrecio).Value = CDbl(r) : _HayCambios = True
+                End If
+            End With
+        End If
+        _FilaAnterior = e.RowIndex
+        Dim Art As String = If(g.Rows(e.RowIndex).Cells(_ColCodigo).Value, "").ToString
+        LUltPrecio.Visible = VisualizarUltimoPrecioMenuItem.Checked AndAlso Art <> ""
+        If Not LUltPrecio.Visible Then Exit Sub
+        Dim P = Function(Centro As String) If(_EsCompra, Doc.AlbC.DimeUltimoPrecio(Art, "", TTercero.Text, Centro), Doc.AlbV.DimeUltimoPrecio(Art, "", TTercero.Text, Centro))
+        LUltPrecio.Text = Format(P(TCentro.Text), "0.00") & " / " & Format(P(""), "0.00")
+    End Sub
+
 End Class
 End Namespace

@@ -76,6 +76,24 @@ Namespace StrTrazabilidad
             DirectCast(sender, TextBox).SelectAll()
         End Sub
 
+        ' A third party or centre typed anew: the names shown beside them are no longer theirs
+        ' (leaving the box, or its "..." picker, looks them up again).
+        Private Sub TTercero_TextChanged(sender As Object, e As EventArgs) Handles TTercero.TextChanged
+            LTercero.Text = "" : LCentro.Text = ""
+        End Sub
+
+        Private Sub TCentro_TextChanged(sender As Object, e As EventArgs) Handles TCentro.TextChanged
+            LCentro.Text = ""
+        End Sub
+
+        ' The state read from the invoice (P or D) shown by its name.
+        Private Sub LEstado_TextChanged(sender As Object, e As EventArgs) Handles LEstado.TextChanged
+            Select Case LEstado.Text
+                Case "P" : LEstado.Text = "Provisional"
+                Case "D" : LEstado.Text = "Definitiva"
+            End Select
+        End Sub
+
     End Class
 
 End Namespace

@@ -48,6 +48,7 @@ Namespace StrTrazabilidad
                 Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "TIPO_TERCERO", TTipoTercero.Text, False, False, ";")
                 Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "DEL_TERCERO", TCentro.Text, False, False, ";")
                 Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "DELEGACION", TDelegacion.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "EJERCICIO", TEjercicio.Text, False, False, ";")
                 Sql &= _Sesion.Db.SQL.CondicionFechas("FECHA", TFecha_0.Text, TFecha_1.Text, True, False)
                 Sql &= _Sesion.Db.SQL.CondicionFechas("VENCIMIENTO_PREV", TFVencIni.Text, TFVencFin.Text, True, False)
                 Select Case CoEstado.SelectedIndex

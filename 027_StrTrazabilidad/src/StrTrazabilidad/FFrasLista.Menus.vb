@@ -220,8 +220,14 @@ Namespace StrTrazabilidad
             LNLineas.Text = Format(_StrGridLin.GridV.RowCount, "")
         End Sub
 
-        Private Sub TSerie_TextChanged(sender As Object, e As EventArgs) Handles TSerie.TextChanged
+        Private Sub TSerie_TextChanged(sender As Object, e As EventArgs) Handles TSerie.TextChanged, TFecha_1.TextChanged
             RehacerLista()
+        End Sub
+
+        ' The exercise box: a double click picks one of the exercises the invoices have.
+        Private Sub TEjercicio_DoubleClick(sender As Object, e As EventArgs) Handles TEjercicio.DoubleClick
+            Dim Ejercicio As String = _Sesion.Db.WPantalla_SeleccionarUnDato("SELECT DISTINCT EJERCICIO FROM " & TablaCab & " WHERE EJERCICIO IS NOT NULL ORDER BY EJERCICIO", "Seleccione ejercicio")
+            If Ejercicio <> "" Then TEjercicio.Text = Ejercicio : RehacerLista()
         End Sub
 
         Private Sub TSerie_DoubleClick(sender As Object, e As EventArgs) Handles TSerie.DoubleClick
