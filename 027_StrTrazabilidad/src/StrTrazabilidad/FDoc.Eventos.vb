@@ -272,11 +272,11 @@ Partial Public Class FDoc
     ''' <summary>Calcular saves the offer, works out its lines, VAT summary and totals and shows the totals in euros.</summary>
     Private Sub TSB_Calcular_Click(sender As Object, e As EventArgs) Handles TSB_Calcular.Click
         If Not Grabar() OrElse Not z_Doc.Calcular() Then Exit Sub
-        LBaseEur.Text = z_Doc.ValorCampoCabecera("ImpBaseEur", "0.00", True)
-        LIvaEur.Text = z_Doc.ValorCampoCabecera("ImpIvaEur", "0.00")
-        LReEur.Text = z_Doc.ValorCampoCabecera("ImpReEur", "0.00")
-        LIrpfEur.Text = z_Doc.ValorCampoCabecera("ImpIrpfEur", "0.00")
-        LTotalEur.Text = z_Doc.ValorCampoCabecera("ImpTotalEur", "0.00")
+        LBaseEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpBaseEur", "", True)), "0.00")
+        LIvaEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpIvaEur")), "0.00")
+        LReEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpReEur")), "0.00")
+        LIrpfEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpIrpfEur")), "0.00")
+        LTotalEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpTotalEur")), "0.00")
     End Sub
 
     ''' <summary>The totals in euros repeated in the status bar (and the total in the header's box).</summary>

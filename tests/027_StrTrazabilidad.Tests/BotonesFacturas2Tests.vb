@@ -1,0 +1,209 @@
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' Issue 32 on the offer (FDoc), the invoice (FFra), the invoice list (FFrasLista) and the deposit
+''' documents' list (FDepoDoc): the items and events that nothing joined, clicked as FMain opens
+''' those screens.
+''' </summary>
+Public Class BotonesFacturas2Tests
+
+    Private Shared Function Texto(f As Object, nombre As String) As String
+        Return CStr(Base027.Ctl(f, nombre).Text)
+    End Function
+
+    ' An input box (VB's InputBox or SW's XF_Inputbox) answered with a text.
+    Private Shared Sub Responder(w As Form, texto As String)
+        CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
+        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
+    End Sub
+
+    ' The report chosen among those listed (FSeleccionaInforme).
+    Private Shared Sub ElegirInforme(b As Base027, codigo As String)
+        b.Dialogos.Acciones("FSeleccionaInforme") = Sub(s)
+                                                        Dim g = DirectCast(Base027.Ctl(s, "Grid"), DataGridView)
+                                                        Dim r = g.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells("INFORME").Value.ToString = codigo)
+                                                        g.ClearSelection()
+                                                        g.CurrentCell = r.Cells(0)
+                                                        r.Selected = True
+                                                        Base027.Clic(Base027.Ctl(s, "BAceptar"))
+                                                    End Sub
+    End Sub
+
+    ' A report of one section on a table (alias C) showing one field.
+    Private Shared Sub Informe(b As Base027, codigo As String, tabla As String, campo As String)
+        Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+        For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+            b.Sql("DELETE FROM " & t & " WHERE INFORME='" & codigo & "'")
+        Next
+        b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('" & codigo & "', 'Informe " & codigo & "', 'Varios', 1, 0, 0, 1, 1, 'DX')")
+        b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('" & codigo & "', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'C." & campo & "', '" & tabla & " C', 'C." & campo & "', 1)")
+        b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('" & codigo & "', 1, 1, 1, 'C', '" & campo & "', 1, 0, 0, 0)")
+    End Sub
+
+    Private Shared Sub Esperar(antes As Integer, n As Integer)
+        Dim fin = Now.AddSeconds(30)
+        Do While Base027.Trabajos() < antes + n AndAlso Now < fin
+            Base027.Pausa(500)
+        Loop
+    End Sub
+
+    ' A new supplier offer from FMain (Compras › Ofertas): entering a line shows its article's last
+    ' price for the supplier (a purchase note); a line left at price 0 asks for it; Calcular totals
+    ' the offer and the euro totals show in the status bar and the header; Imprimir prints it in
+    ' the default format (OFEC), Impresora keeps a printer, Modificar formato opens the designer.
+    <Fact>
+    Public Sub Oferta_UltimoPrecioPrecioCeroCalcularEImprimir()
+        Using b As New Base027
+            Informe(b, "OFEC", "DocOfeCCab", "CodTercero")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H34P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H34P','Proveedores H34','P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H34A'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,COD_TIPO_P,SITUACION) VALUES ('H34A','Carnes H34A','H34P','H34P','A')")
+            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO='H34-1'")
+            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_PEDIDO='H34-1'")
+            b.Sql("INSERT INTO TB_ALBC_CAB (COD_PEDIDO,COD_TERCERO,TIPO_TERCERO,COD_CENTRO,FECHA_ENTREGA,DIVISA) VALUES ('H34-1','H34A','H34P','01','2026-12-01','EUR')")
+            b.Sql("INSERT INTO TB_ALBC_LIN (COD_PEDIDO,NUM_LINEA,COD_ARTICULO,PRECIO_DIV,UD_REAL,KG_REAL) VALUES ('H34-1',1,'H34L',3.2,1,10)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "NuevaOfertaDeProveedorToolStripMenuItem"))
+            Dim f = Base027.Abierto("FDoc")
+            DirectCast(Base027.Ctl(f, "TTercero"), Control).Text = "H34A"
+            DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedTab = DirectCast(Base027.Ctl(f, "TabLineas"), TabPage)
+            Dim g = DirectCast(Base027.Ctl(f, "StrGrLineas"), StrControles.StrGrid).StrGr
+            Dim i = g.Rows.Add()
+            g.Rows(i).Cells(3).Value = "H34L" : g.Rows(i).Cells(7).Value = "Jamón"
+            g.Rows(i).Cells(10).Value = 100 : g.Rows(i).Cells(23).Value = "G"
+            ' Leaving the line at price 0: its price asked for, and taken.
+            b.Dialogos.Acciones("Form") = Sub(w) Responder(w, "4")
+            g.CurrentCell = g.Rows(g.Rows.Count - 1).Cells(3)
+            g.CurrentCell = g.Rows(i).Cells(3)
+            Base027.Pausa()
+            Assert.True(DirectCast(Base027.Ctl(f, "LUltPrecio"), Control).Visible, Texto(f, "LUltPrecio") & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(Format(3.2, "0.00") & " / " & Format(3.2, "0.00"), Texto(f, "LUltPrecio"))
+            g.CurrentCell = g.Rows(g.Rows.Count - 1).Cells(3)
+            Base027.Pausa()
+            Assert.True("4" = CStr(g.Rows(i).Cells(14).Value), String.Join(" / ", b.Dialogos.Vistos))
+            ' Calcular: 100 kg at 4 give a base of 400, in the status bar too.
+            Base027.Clic(Base027.Ctl(f, "TSB_Calcular"))
+            Dim id = Texto(f, "LId")
+            Assert.Equal(400, Val(b.Valor("SELECT ImpBaseEur FROM DocOfeCCab WHERE Id=" & id)))
+            Assert.Equal(Format(400, "0.00"), Texto(f, "TSL_Base"))
+            Dim total = Format(CDbl(b.Valor("SELECT ImpTotalEur FROM DocOfeCCab WHERE Id=" & id)), "0.00")
+            Assert.Equal(total, Texto(f, "TSL_Total"))
+            Assert.Equal(total & " €", Texto(f, "LTotalEurCab"))
+            ' Imprimir: one job, the offer counted as printed.
+            Dim antes = Base027.Trabajos()
+            Base027.Clic(Base027.Ctl(f, "ImprimirToolStripMenuItem"))
+            Esperar(antes, 1)
+            Assert.True(antes + 1 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("1", b.Valor("SELECT NumImpresiones FROM DocOfeCCab WHERE Id=" & id))
+            ' Impresora: the print dialog, its settings kept for the next prints.
+            Base027.Clic(Base027.Ctl(f, "ImpresoraToolStripMenuItem"))
+            Base027.Pausa()
+            Assert.NotNull(Base027.Ctl(f, "_Impresora"))
+            ' Modificar formato: the report designer on the offer's format.
+            Base027.Clic(Base027.Ctl(f, "ModificarFormatoToolStripMenuItem"))
+            Base027.Pausa()
+            Dim d = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) Equals(x.Tag, "StrInformes DX"))
+            Assert.True(d IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
+            d.Close()
+            f.Close()
+        End Using
+    End Sub
+
+    ' A customer's invoice (FacturacionTests' set-up) in FMain's invoice list: the exercise picked
+    ' with a double click filters the list, an end date typed refreshes it; the invoice opened shows
+    ' its state by name, and a third party or centre typed clears the names beside them.
+    <Fact>
+    Public Sub Factura_EjercicioFechaEstadoYNombres()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, "CH34"}), String())
+            Dim fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
+            Assert.NotEqual("", fra)
+            b.Sql("UPDATE TB_CABFACT SET EJERCICIO=NULL WHERE EJERCICIO='H34'")
+            b.Sql("UPDATE TB_CABFACT SET EJERCICIO='H34' WHERE COD_FACTURA='" & fra & "'")
+            Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
+            Dim l = Base027.Abierto("FFrasLista")
+            Dim gv = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
+            b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                    DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "H34"
+                                                    Base027.Llamar(s, "Aceptar")
+                                                    s.DialogResult = DialogResult.OK
+                                                End Sub
+            Dim te = DirectCast(Base027.Ctl(l, "TEjercicio"), Control)
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(te, {EventArgs.Empty})
+            Base027.Pausa()
+            Assert.True("H34" = te.Text, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(1, gv.RowCount)
+            Assert.Equal(fra, gv.GetDataRow(0)("COD_FACTURA").ToString)
+            ' An end date before the invoice's, typed: the list follows without Rehacer.
+            DirectCast(Base027.Ctl(l, "TFecha_1"), Control).Text = Format(New Date(2000, 1, 1), "d")
+            Assert.Equal(0, gv.RowCount)
+            DirectCast(Base027.Ctl(l, "TFecha_1"), Control).Text = ""
+            Assert.Equal(1, gv.RowCount)
+            gv.FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
+            Dim f = Base027.Abierto("FFra")
+            Assert.Equal("Provisional", Texto(f, "LEstado"))
+            DirectCast(Base027.Ctl(f, "LTercero"), Control).Text = "Cliente"
+            DirectCast(Base027.Ctl(f, "LCentro"), Control).Text = "Centro"
+            DirectCast(Base027.Ctl(f, "TCentro"), Control).Text = "9"
+            Assert.Equal("Cliente|", Texto(f, "LTercero") & "|" & Texto(f, "LCentro"))
+            DirectCast(Base027.Ctl(f, "LCentro"), Control).Text = "Centro"
+            DirectCast(Base027.Ctl(f, "TTercero"), Control).Text = "OTRO"
+            Assert.Equal("|", Texto(f, "LTercero") & "|" & Texto(f, "LCentro"))
+            f.Close()
+            l.Close()
+        End Using
+    End Sub
+
+    ' A deposit entry of customer H34D with a line and an element, in FMain's list of deposit
+    ' documents: Editar registros shows its header, line and detail records; Selección › Cambiar
+    ' propietario sets its owner; Informes Str prints the documents listed in the report chosen.
+    <Fact>
+    Public Sub Depositos_EditarRegistrosPropietarioEInformes()
+        Using b As New Base027
+            Informe(b, "H34DP", "TB_DEPO_CAB", "COD_DEPO")
+            b.Sql("DELETE FROM TB_DEPO_CAB WHERE COD_DEPO='H34-D1'")
+            b.Sql("DELETE FROM TB_DEPO_LIN WHERE COD_DEPO='H34-D1'")
+            b.Sql("DELETE FROM TB_DEPO_ELEM WHERE ID='H34-E1'")
+            b.Sql("INSERT INTO TB_DEPO_CAB (COD_DEPO,TIPO_DOC,COD_TERCERO,FECHA) VALUES ('H34-D1','E','H34D','" & Format(Today, "yyyy-MM-dd") & "')")
+            b.Sql("INSERT INTO TB_DEPO_LIN (COD_DEPO,NUM_LINEA) VALUES ('H34-D1',1)")
+            b.Sql("INSERT INTO TB_DEPO_ELEM (ID,COD_DEPO_E,LINEA_E) VALUES ('H34-E1','H34-D1',1)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Llamar(m, "ListaDocumentosMenuItem_Click", m, EventArgs.Empty)
+            Dim l = Base027.Abierto("FDepoDoc")
+            DirectCast(Base027.Ctl(l, "TTercero"), Control).Text = "H34D"
+            Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+            Dim gv = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
+            Assert.Equal(1, gv.RowCount)
+            gv.FocusedRowHandle = 0
+            Dim vistos As New List(Of String)
+            For Each item In {"EditarRegistrosCabeceraMenuItem", "EditarRegistrosLineasMenuItem", "EditarRegistrosDetalleMenuItem"}
+                b.Dialogos.Acciones("FGrDatos") = Sub(d)
+                                                      vistos.Add(d.Text & "|" & DirectCast(Base027.Ctl(d, "LV"), ListView).Items.Count)
+                                                      d.Close()
+                                                  End Sub
+                Base027.Clic(Base027.Ctl(l, item))
+                Base027.Pausa()
+            Next
+            Assert.Equal({"Cabecera H34-D1|1", "Líneas H34-D1|1", "Detalle H34-D1|1"}, vistos.ToArray)
+            ' Cambiar propietario: the value typed in, the change confirmed.
+            b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "H34O")
+            b.Dialogos.Respuesta = DialogResult.Yes
+            gv.SelectRow(0)
+            Base027.Clic(Base027.Ctl(l, "SelCambiarPropietarioMenuItem"))
+            Base027.Pausa()
+            Base027.Pausa(1000)
+            Assert.True("H34O" = b.Valor("SELECT CodPropietario FROM TB_DEPO_CAB WHERE COD_DEPO='H34-D1'"), b.Valor("SELECT CodPropietario || '|' || COD_DEPO FROM TB_DEPO_CAB WHERE CodPropietario IS NOT NULL") & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            ' Informes › Informes Str: the report chosen, printed on the documents listed.
+            ElegirInforme(b, "H34DP")
+            Dim antes = Base027.Trabajos()
+            Base027.Clic(Base027.Ctl(l, "InformesStrMenuItem"))
+            Esperar(antes, 1)
+            Assert.True(antes + 1 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            l.Close()
+        End Using
+    End Sub
+
+End Class
