@@ -112,7 +112,7 @@ Public Class BotonesFacturas2Tests
 
     ' A customer's invoice (FacturacionTests' set-up) in FMain's invoice list: the exercise picked
     ' with a double click filters the list, an end date typed refreshes it; the invoice opened shows
-    ' its state by name, and a third party or centre typed clears the names beside them.
+    ' only a provisional one takes new lines, and a third party or centre typed clears the names beside them.
     <Fact>
     Public Sub Factura_EjercicioFechaEstadoYNombres()
         Using b As New Base027
@@ -144,7 +144,11 @@ Public Class BotonesFacturas2Tests
             gv.FocusedRowHandle = 0
             Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
             Dim f = Base027.Abierto("FFra")
-            Assert.Equal("Provisional", Texto(f, "LEstado"))
+            ' Provisional: its lines can be added; made definitive and shown again, they can't.
+            Assert.True(DirectCast(Base027.Ctl(f, "BNuevaLinea"), Control).Enabled)
+            b.Sql("UPDATE TB_CABFACT SET ESTADO='D' WHERE COD_FACTURA='" & fra & "'")
+            Base027.Llamar(f, "RellenaFRA")
+            Assert.Equal("D|False|False", Texto(f, "LEstado") & "|" & DirectCast(Base027.Ctl(f, "BNuevaLinea"), Control).Enabled & "|" & DirectCast(Base027.Ctl(f, "BImpAlb"), Control).Enabled)
             DirectCast(Base027.Ctl(f, "LTercero"), Control).Text = "Cliente"
             DirectCast(Base027.Ctl(f, "LCentro"), Control).Text = "Centro"
             DirectCast(Base027.Ctl(f, "TCentro"), Control).Text = "9"

@@ -86,12 +86,11 @@ Namespace StrTrazabilidad
             LCentro.Text = ""
         End Sub
 
-        ' The state read from the invoice (P or D) shown by its name.
+        ' The state read from the invoice (P or D): its lines can be added, deleted or brought from
+        ' delivery notes only while it is provisional (as F5 and Cambiar IVA require).
         Private Sub LEstado_TextChanged(sender As Object, e As EventArgs) Handles LEstado.TextChanged
-            Select Case LEstado.Text
-                Case "P" : LEstado.Text = "Provisional"
-                Case "D" : LEstado.Text = "Definitiva"
-            End Select
+            Dim Provisional As Boolean = LEstado.Text = "" OrElse LEstado.Text = "P"
+            BNuevaLinea.Enabled = Provisional : BBorrarLinea.Enabled = Provisional : BImpAlb.Enabled = Provisional : BQuitarAlbaran.Enabled = Provisional
         End Sub
 
     End Class
