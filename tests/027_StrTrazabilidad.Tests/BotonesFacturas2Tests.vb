@@ -50,7 +50,8 @@ Public Class BotonesFacturas2Tests
     ' A new supplier offer from FMain (Compras › Ofertas): entering a line shows its article's last
     ' price for the supplier (a purchase note); a line left at price 0 asks for it; Calcular totals
     ' the offer and the euro totals show in the status bar and the header; Imprimir prints it in
-    ' the default format (OFEC), Impresora keeps a printer, Modificar formato opens the designer.
+    ' the default format (OFEC), Impresora keeps a printer, Modificar formato opens the designer;
+    ' Bloquear documento locks it.
     <Fact>
     Public Sub Oferta_UltimoPrecioPrecioCeroCalcularEImprimir()
         Using b As New Base027
@@ -106,6 +107,11 @@ Public Class BotonesFacturas2Tests
             Dim d = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) Equals(x.Tag, "StrInformes DX"))
             Assert.True(d IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
             d.Close()
+            ' Bloquear documento: third party and lines locked until Desbloquear.
+            Base027.Clic(Base027.Ctl(f, "TSB_BloqueoAbierto"))
+            Assert.True(DirectCast(Base027.Ctl(f, "TTercero"), TextBox).ReadOnly AndAlso g.ReadOnly AndAlso DirectCast(Base027.Ctl(f, "TSB_BloqueoCerrado"), ToolStripItem).Available)
+            Base027.Clic(Base027.Ctl(f, "TSB_BloqueoCerrado"))
+            Assert.False(DirectCast(Base027.Ctl(f, "TTercero"), TextBox).ReadOnly OrElse g.ReadOnly)
             f.Close()
         End Using
     End Sub

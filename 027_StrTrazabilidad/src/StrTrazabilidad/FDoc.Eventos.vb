@@ -311,5 +311,16 @@ Partial Public Class FDoc
         LUltPrecio.Text = Format(P(TCentro.Text), "0.00") & " / " & Format(P(""), "0.00")
     End Sub
 
+    ''' <summary>
+    ''' "Bloquear documento" locks the offer's third party, centre and lines against changes (the
+    ''' padlock shows beside the third party); "Desbloquear" frees them.
+    ''' </summary>
+    Private Sub TSB_Bloqueo_Click(sender As Object, e As EventArgs) Handles TSB_BloqueoAbierto.Click, TSB_BloqueoCerrado.Click
+        _Bloqueado = sender Is TSB_BloqueoAbierto
+        TSB_BloqueoAbierto.Visible = Not _Bloqueado : TSB_BloqueoCerrado.Visible = _Bloqueado : LBloqueado.Visible = _Bloqueado
+        TTercero.ReadOnly = _Bloqueado : TCentro.ReadOnly = _Bloqueado : BTercero.Enabled = Not _Bloqueado : BCentro.Enabled = Not _Bloqueado
+        StrGrLineas.StrGr.ReadOnly = _Bloqueado
+    End Sub
+
 End Class
 End Namespace
