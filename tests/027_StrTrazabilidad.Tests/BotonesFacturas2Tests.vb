@@ -17,18 +17,6 @@ Public Class BotonesFacturas2Tests
         If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
     End Sub
 
-    ' The report chosen among those listed (FSeleccionaInforme).
-    Private Shared Sub ElegirInforme(b As Base027, codigo As String)
-        b.Dialogos.Acciones("FSeleccionaInforme") = Sub(s)
-                                                        Dim g = DirectCast(Base027.Ctl(s, "Grid"), DataGridView)
-                                                        Dim r = g.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells("INFORME").Value.ToString = codigo)
-                                                        g.ClearSelection()
-                                                        g.CurrentCell = r.Cells(0)
-                                                        r.Selected = True
-                                                        Base027.Clic(Base027.Ctl(s, "BAceptar"))
-                                                    End Sub
-    End Sub
-
     ' A report of one section on a table (alias C) showing one field.
     Private Shared Sub Informe(b As Base027, codigo As String, tabla As String, campo As String)
         Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
@@ -167,19 +155,13 @@ Public Class BotonesFacturas2Tests
         End Using
     End Sub
 
-    ' A deposit entry of customer H34D with a line and an element, in FMain's list of deposit
-    ' documents: Editar registros shows its header, line and detail records; Selección › Cambiar
-    ' propietario sets its owner; Informes Str prints the documents listed in the report chosen.
+    ' A deposit entry of customer H34D in FMain's list of deposit documents: Selección › Cambiar
+    ' propietario sets its owner.
     <Fact>
-    Public Sub Depositos_EditarRegistrosPropietarioEInformes()
+    Public Sub Depositos_CambiarPropietario()
         Using b As New Base027
-            Informe(b, "H34DP", "TB_DEPO_CAB", "COD_DEPO")
             b.Sql("DELETE FROM TB_DEPO_CAB WHERE COD_DEPO='H34-D1'")
-            b.Sql("DELETE FROM TB_DEPO_LIN WHERE COD_DEPO='H34-D1'")
-            b.Sql("DELETE FROM TB_DEPO_ELEM WHERE ID='H34-E1'")
             b.Sql("INSERT INTO TB_DEPO_CAB (COD_DEPO,TIPO_DOC,COD_TERCERO,FECHA) VALUES ('H34-D1','E','H34D','" & Format(Today, "yyyy-MM-dd") & "')")
-            b.Sql("INSERT INTO TB_DEPO_LIN (COD_DEPO,NUM_LINEA) VALUES ('H34-D1',1)")
-            b.Sql("INSERT INTO TB_DEPO_ELEM (ID,COD_DEPO_E,LINEA_E) VALUES ('H34-E1','H34-D1',1)")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Llamar(m, "ListaDocumentosMenuItem_Click", m, EventArgs.Empty)
             Dim l = Base027.Abierto("FDepoDoc")
@@ -187,17 +169,6 @@ Public Class BotonesFacturas2Tests
             Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
             Dim gv = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
             Assert.Equal(1, gv.RowCount)
-            gv.FocusedRowHandle = 0
-            Dim vistos As New List(Of String)
-            For Each item In {"EditarRegistrosCabeceraMenuItem", "EditarRegistrosLineasMenuItem", "EditarRegistrosDetalleMenuItem"}
-                b.Dialogos.Acciones("FGrDatos") = Sub(d)
-                                                      vistos.Add(d.Text & "|" & DirectCast(Base027.Ctl(d, "LV"), ListView).Items.Count)
-                                                      d.Close()
-                                                  End Sub
-                Base027.Clic(Base027.Ctl(l, item))
-                Base027.Pausa()
-            Next
-            Assert.Equal({"Cabecera H34-D1|1", "Líneas H34-D1|1", "Detalle H34-D1|1"}, vistos.ToArray)
             ' Cambiar propietario: the value typed in, the change confirmed.
             b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "H34O")
             b.Dialogos.Respuesta = DialogResult.Yes
@@ -206,12 +177,6 @@ Public Class BotonesFacturas2Tests
             Base027.Pausa()
             Base027.Pausa(1000)
             Assert.True("H34O" = b.Valor("SELECT CodPropietario FROM TB_DEPO_CAB WHERE COD_DEPO='H34-D1'"), b.Valor("SELECT CodPropietario || '|' || COD_DEPO FROM TB_DEPO_CAB WHERE CodPropietario IS NOT NULL") & " / " & String.Join(" / ", b.Dialogos.Vistos))
-            ' Informes › Informes Str: the report chosen, printed on the documents listed.
-            ElegirInforme(b, "H34DP")
-            Dim antes = Base027.Trabajos()
-            Base027.Clic(Base027.Ctl(l, "InformesStrMenuItem"))
-            Esperar(antes, 1)
-            Assert.True(antes + 1 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
             l.Close()
         End Using
     End Sub

@@ -108,24 +108,6 @@ Namespace StrTrazabilidad
             If StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion, "TB_DEPO_CAB", "CodPropietario", "Propietario", True, CampoId:="COD_DEPO") > 0 Then RehacerLista()
         End Sub
 
-        ''' <summary>Actual › Editar registros: the current document's header, lines or detail (its elements) records.</summary>
-        Private Sub EditarRegistros_Click(sender As Object, e As EventArgs) Handles EditarRegistrosCabeceraMenuItem.Click, EditarRegistrosLineasMenuItem.Click, EditarRegistrosDetalleMenuItem.Click
-            If CodDepoActual = "" Then Exit Sub
-            Dim Cod As String = _Sesion.Db.SQL.PonComillas(CodDepoActual)
-            Dim Sql As String = If(sender Is EditarRegistrosCabeceraMenuItem, "SELECT * FROM TB_DEPO_CAB WHERE COD_DEPO=" & Cod,
-                                If(sender Is EditarRegistrosLineasMenuItem, "SELECT * FROM TB_DEPO_LIN WHERE COD_DEPO=" & Cod & " ORDER BY NUM_LINEA",
-                                   "SELECT * FROM TB_DEPO_ELEM WHERE COD_DEPO_E=" & Cod & " OR COD_DEPO_S=" & Cod & " ORDER BY ID"))
-            Dim F As New SW.FGrDatos
-            F.MostrarLista(_Sesion.Db, Sql, DirectCast(sender, ToolStripItem).Text & " " & CodDepoActual, True, False, False, False, False, Nothing)
-            RehacerLista()
-        End Sub
-
-        ''' <summary>Informes › Informes Str (of the documents or of their lines): a report picked and printed on the documents listed.</summary>
-        Private Sub InformesStr_Click(sender As Object, e As EventArgs) Handles InformesStrMenuItem.Click, InformesStrLinMenuItem.Click
-            Dim Cods = DirectCast(GridControl1.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) _Sesion.Db.SQL.PonComillas(r("COD_DEPO").ToString)).ToArray
-            _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme("", If(Cods.Length > 0, "C.COD_DEPO IN (" & String.Join(",", Cods) & ")", "1=0"), Nothing)
-        End Sub
-
         Private Sub SelCambiarOtroCampo_Click(sender As Object, e As EventArgs) Handles SelCambiarOtroCampoMenuItem.Click
             Dim Campo As String = ""
             If SW.Util.StrInputBox("Campo cuyo valor desea cambiar", Campo) AndAlso StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion, "TB_DEPO_CAB", Campo, "", True, CampoId:="COD_DEPO") > 0 Then RehacerLista()
