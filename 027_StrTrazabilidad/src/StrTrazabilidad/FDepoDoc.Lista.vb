@@ -104,6 +104,10 @@ Namespace StrTrazabilidad
             If StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion, "TB_DEPO_CAB", "COD_TERCERO", "Cliente", True, CampoId:="COD_DEPO") > 0 Then RehacerLista()
         End Sub
 
+        Private Sub SelCambiarPropietario_Click(sender As Object, e As EventArgs) Handles SelCambiarPropietarioMenuItem.Click
+            If StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion, "TB_DEPO_CAB", "CodPropietario", "Propietario", True, CampoId:="COD_DEPO") > 0 Then RehacerLista()
+        End Sub
+
         Private Sub SelCambiarOtroCampo_Click(sender As Object, e As EventArgs) Handles SelCambiarOtroCampoMenuItem.Click
             Dim Campo As String = ""
             If SW.Util.StrInputBox("Campo cuyo valor desea cambiar", Campo) AndAlso StrT.Datos.CambiarSeleccion(_StrGrid.Seleccion, "TB_DEPO_CAB", Campo, "", True, CampoId:="COD_DEPO") > 0 Then RehacerLista()

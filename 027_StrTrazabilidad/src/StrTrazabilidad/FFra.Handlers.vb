@@ -76,6 +76,23 @@ Namespace StrTrazabilidad
             DirectCast(sender, TextBox).SelectAll()
         End Sub
 
+        ' A third party or centre typed anew: the names shown beside them are no longer theirs
+        ' (leaving the box, or its "..." picker, looks them up again).
+        Private Sub TTercero_TextChanged(sender As Object, e As EventArgs) Handles TTercero.TextChanged
+            LTercero.Text = "" : LCentro.Text = ""
+        End Sub
+
+        Private Sub TCentro_TextChanged(sender As Object, e As EventArgs) Handles TCentro.TextChanged
+            LCentro.Text = ""
+        End Sub
+
+        ' The state read from the invoice (P or D): its lines can be added, deleted or brought from
+        ' delivery notes only while it is provisional (as F5 and Cambiar IVA require).
+        Private Sub LEstado_TextChanged(sender As Object, e As EventArgs) Handles LEstado.TextChanged
+            Dim Provisional As Boolean = LEstado.Text = "" OrElse LEstado.Text = "P"
+            BNuevaLinea.Enabled = Provisional : BBorrarLinea.Enabled = Provisional : BImpAlb.Enabled = Provisional : BQuitarAlbaran.Enabled = Provisional
+        End Sub
+
     End Class
 
 End Namespace
