@@ -127,7 +127,7 @@ Partial Public Class __Core
 		Public Class __Puestos
 			Inherits __Maestro
 			Public Sub New(cnx As __Conexion)
-				MyBase.New(cnx, "Puestos", Crear_DD("S_Puestos", "P", "", "Puesto", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 3), "Puestos")
+				MyBase.New(cnx, "Puestos", Crear_DD("S_Puestos", "P", "", "Puesto", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 3), "Puestos", 0, NorsaNia.__Conexion.BasesDeDatos.Sistema)
 			End Sub
 
 			''' <summary>

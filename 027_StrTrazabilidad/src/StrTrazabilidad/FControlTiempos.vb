@@ -108,6 +108,10 @@ Public Class FControlTiempos
     Private Sub BOperario_Click(sender As System.Object, e As System.EventArgs) Handles BOperario.Click
         Call _ST.Core.Empresa.Personal.WinPantallaSeleccionarOperario(Me.TOperario, True)
     End Sub
+    ' The workstation "..." of the filter, as FElementosLista's BPuesto picks it.
+    Private Sub BPuesto_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+        Call _ST.Core.Sistema.Puestos.WinPantallaSeleccionar(Me.TPuesto, "{Codigo},{Nombre}", "", True, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
+    End Sub
     Private Sub ImprimirListaActualMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ImprimirListaActualMenuItem.Click
         Call SW.Form.Control.LV.Imprimir(LV, "Listado de control de tiempos")
     End Sub

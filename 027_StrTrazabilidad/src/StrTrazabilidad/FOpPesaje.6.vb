@@ -263,6 +263,7 @@ Salir:
             ' When the EtiTotalTodo setting is empty, the total label falls back to the item's
             ' label code.
             If EtiTotalTodo = "" Then EtiTotalTodo = CodigoEtiqueta()
+            If TEtiTotales.Text <> "" Then EtiTotalTodo = TEtiTotales.Text
             Dim Eti As New Elemento
             Dim PesoF As Decimal = LTotalKg.Text.A_Decimal
             Dim NumUnidadesF As Integer = LTotalUd.Text.A_Integer

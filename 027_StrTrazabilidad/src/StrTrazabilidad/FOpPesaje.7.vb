@@ -212,7 +212,7 @@ Partial Friend Class FOpPesaje
 
     End Sub
 
-    Private Sub BEan128_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BEan128.Click
+    Private Sub BEan128_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BEan128.Click, EscanearEtiquetasProveedorMenuItem.Click
         Try
 
             ' Only fields the reader filled, meaning non-empty or non-zero, overwrite the current

@@ -649,6 +649,12 @@ Friend Class FRecepcionar
         TLote.Text = StrT.Doc.AlbV.PreguntaLote("")
     End Sub
 
+    ' The observation "..." (F12 in its box): the note written in a larger, multi-line box.
+    Private Sub BObservacion_Click(sender As Object, e As EventArgs) Handles BObservacion.Click
+        Dim t As String = TObservacion.Text
+        If SW.Util.StrInputBox("Observación:", t, False, False, "", True, True) Then TObservacion.Text = t
+    End Sub
+
     Private Sub LOrigenTipoTercero_TextChanged(sender As Object, e As EventArgs) Handles LOrigenTipoTercero.TextChanged
         ' Copies the supplier fields into the header labels only in supplier mode, where TabC2
         ' holds TabProveedor.
