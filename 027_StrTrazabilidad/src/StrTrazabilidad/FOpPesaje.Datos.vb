@@ -186,6 +186,8 @@ Namespace StrTrazabilidad
             Dim p As Object() = _Sesion.Db.DimeValorCampos("SELECT TIPO_TERCERO,COD_TERCERO,COD_CENTRO,NOMBRE_TERCERO FROM TB_ALBC_CAB WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodPedido))
             If p IsNot Nothing Then
                 _TipoProveedor = p(0) & "" : _CodProveedor = p(1) & "" : _CodCentroProveedor = p(2) & "" : _NombreProveedor = p(3) & ""
+                ' Grabar takes the weighing's supplier from TProveedor (the Variables tab), as its picker BProveedor leaves it.
+                TProveedor.Text = _CodProveedor : ColocaNombreProve()
             End If
             PaisOri = PaisOri_ : PaisCri = PaisCri_ : PaisMat = PaisMat_ : NrsMat = NrsMat_ : PaisDes = PaisDes_ : NrsDes = NrsDes_
             FechaProduccion = FechaProd : FechaCaducidad = FechaCad

@@ -29,8 +29,9 @@ Namespace StrTrazabilidad
                 End If
                 ' The states to choose for an article that has none (EstadoActual takes the initial).
                 If CoEstado.Items.Count = 0 Then CoEstado.Items.AddRange({"Fresco", "Congelado"})
-                ' Shipping an order: its lines are the articles to weigh.
-                If _CodPedidoVenta <> "" Then RellenaArticulos()
+                ' Shipping an order: its lines are the articles to weigh; a reception: its purchase order's lines, or
+                ' the articles received (CH_RECEPCION) for an order made in the wizard (RellenaArticulos' Recepcion branch).
+                If _CodPedidoVenta <> "" OrElse _Operacion = TiposOperacion.Recepcion Then RellenaArticulos()
             Catch ex As Exception
                 Util.MostrarError(ex)
             End Try
