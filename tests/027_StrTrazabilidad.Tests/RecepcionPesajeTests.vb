@@ -76,8 +76,8 @@ Public Class RecepcionPesajeTests
                 b.Dialogos.Respuesta = DialogResult.OK
                 Dim cod = b.Valor("SELECT COD_PEDIDO FROM " & tabla & " WHERE COD_TERCERO='H35P'")
                 Assert.True(articulos = "H35A1,H35A2", articulos & " / " & String.Join(" / ", b.Dialogos.Vistos))
-                Dim elem = b.Valor("SELECT COD_ARTICULO || '|' || PESO_BRUTO || '|' || PROVEEDOR FROM ELEM_RECEPCION WHERE CodPedidoCompra='" & cod & "'")
-                Assert.True(elem = "H35A1|9.75|H35P", elem & " / " & String.Join(" / ", b.Dialogos.Vistos))
+                Dim elem = b.Valor("SELECT COD_ARTICULO || '|' || PESO_BRUTO || '|' || PROVEEDOR || '|' || COD_UBICACION FROM ELEM_RECEPCION WHERE CodPedidoCompra='" & cod & "'")
+                Assert.True(elem = "H35A1|9.75|H35P|H35U", elem & " / " & String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Equal("H35A1:9.75", b.Valor("SELECT COD_ARTICULO || ':' || KG_REAL FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'"))
                 Base027.Pausa(500)
                 Assert.Contains(Directory.GetFiles(carpeta).Select(Function(a) File.ReadAllText(a)), Function(e) e.StartsWith("^XA^FDH35A1 "))

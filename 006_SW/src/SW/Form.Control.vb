@@ -249,15 +249,24 @@ Namespace SW.Form
         ''' Windows Forms combos, tool-strip combos and editors with Properties.Items.
         ''' </summary>
         Public Class Combo
+            ''' <summary>The code kept as value by a combo bound to a table (ValueMember), "" with none chosen; Nothing for any other combo.</summary>
+            Private Shared Function Valor(combo As Object) As String
+                Dim w = TryCast(combo, WF.ComboBox)
+                If w Is Nothing OrElse Not TypeOf w.DataSource Is DataTable OrElse w.ValueMember = "" Then Return Nothing
+                Return Convert.ToString(w.SelectedValue)
+            End Function
+
             Private Shared Function Elementos(combo As Object) As IList
                 If TypeOf combo Is WF.ComboBox Then Return CType(combo, WF.ComboBox).Items
                 If TypeOf combo Is WF.ToolStripComboBox Then Return CType(combo, WF.ToolStripComboBox).Items
                 Return CType(combo.Properties.Items, IList)
             End Function
 
-            ''' <summary>The code of the chosen item (its text up to the first space, without the colon of a listing's "Code: Name"), or porDefecto when none.</summary>
+            ''' <summary>The code of the chosen item (the value of a combo bound to a list with its code as value, as a master fills it; else its text up to the first space, without the colon of a listing's "Code: Name"), or porDefecto when none.</summary>
             Public Shared Function CodigoSeleccionado(combo As Object, Optional porDefecto As String = "") As String
                 If combo Is Nothing Then Return porDefecto
+                Dim v = Valor(combo)
+                If v IsNot Nothing Then Return If(v = "", porDefecto, v)
                 Dim t As String = Convert.ToString(combo.Text)
                 If String.IsNullOrWhiteSpace(t) Then Return porDefecto
                 Return SL.Datos.VCad(t.Trim, " ").TrimEnd(":"c)
@@ -271,8 +280,10 @@ Namespace SW.Form
                 If combo Is Nothing Then Return False
                 Dim c = If(codigo, "").Trim
                 Dim l = Elementos(combo)
+                Dim w = If(Valor(combo) Is Nothing, Nothing, CType(combo, WF.ComboBox))
                 For i As Integer = 0 To l.Count - 1
-                    Dim t = Convert.ToString(l(i)).Trim
+                    Dim t = If(w Is Nothing, Convert.ToString(l(i)), w.GetItemText(l(i))).Trim
+                    If w IsNot Nothing AndAlso String.Equals(Convert.ToString(CType(l(i), DataRowView)(w.ValueMember)), c, StringComparison.OrdinalIgnoreCase) Then t = c
                     If String.Equals(t, c, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(SL.Datos.VCad(t, " "), c, StringComparison.OrdinalIgnoreCase) Then
                         combo.SelectedIndex = i
                         Return True
