@@ -8,7 +8,7 @@ Public Class RecepcionPesajeTests
 
     ' Supplier H35P; the articles received H35A1, H35A2 (CH_RECEPCION) and H35V, sold only; a label
     ' and a location. The weighing lists the received ones, and its element and note line carry the
-    ' article, the scale's weight and the supplier.
+    ' article, the scale's weight, the supplier, the location and the state chosen in the wizard.
     <Fact>
     Public Sub SinPedidoPrevio_ListaLosArticulosDeRecepcion_YLaPesadaPasaAlAlbaranConSuProveedor()
         Using b As New Base027
@@ -44,6 +44,7 @@ Public Class RecepcionPesajeTests
                                                           DirectCast(Base027.Ctl(f, "TOrigenTercero"), Control).Text = "H35P"
                                                           Base027.Clic(Base027.Ctl(f, "BSiguiente"))
                                                           DirectCast(Base027.Ctl(f, "TReferencia"), Control).Text = "ALB-H35"
+                                                          DirectCast(Base027.Ctl(f, "RaCongelado"), RadioButton).Checked = True
                                                           Base027.Clic(Base027.Ctl(f, "BSiguiente"))
                                                       End Sub
                 ' The scale's record type, asked while the weighing starts: Pieza. The weighing is done once
@@ -65,7 +66,6 @@ Public Class RecepcionPesajeTests
                     DirectCast(Base027.Ctl(p, "CoDetalleDestino"), ComboBox).SelectedValue = "H35U"
                     lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "H35A1").Selected = True
                     Base027.Pausa(50)
-                    DirectCast(Base027.Ctl(p, "CoEstado"), ComboBox).SelectedIndex = 0
                     Base027.Clic(Base027.Ctl(Base027.Ctl(p, "Visor1"), "BPeso"))
                     Base027.Clic(Base027.Ctl(p, "BGrabar"))
                     p.Close()
@@ -76,8 +76,8 @@ Public Class RecepcionPesajeTests
                 b.Dialogos.Respuesta = DialogResult.OK
                 Dim cod = b.Valor("SELECT COD_PEDIDO FROM " & tabla & " WHERE COD_TERCERO='H35P'")
                 Assert.True(articulos = "H35A1,H35A2", articulos & " / " & String.Join(" / ", b.Dialogos.Vistos))
-                Dim elem = b.Valor("SELECT COD_ARTICULO || '|' || PESO_BRUTO || '|' || PROVEEDOR || '|' || COD_UBICACION FROM ELEM_RECEPCION WHERE CodPedidoCompra='" & cod & "'")
-                Assert.True(elem = "H35A1|9.75|H35P|H35U", elem & " / " & String.Join(" / ", b.Dialogos.Vistos))
+                Dim elem = b.Valor("SELECT COD_ARTICULO || '|' || PESO_BRUTO || '|' || PROVEEDOR || '|' || COD_UBICACION || '|' || Estado FROM ELEM_RECEPCION WHERE CodPedidoCompra='" & cod & "'")
+                Assert.True(elem = "H35A1|9.75|H35P|H35U|C", elem & " / " & String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Equal("H35A1:9.75", b.Valor("SELECT COD_ARTICULO || ':' || KG_REAL FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'"))
                 Base027.Pausa(500)
                 Assert.Contains(Directory.GetFiles(carpeta).Select(Function(a) File.ReadAllText(a)), Function(e) e.StartsWith("^XA^FDH35A1 "))

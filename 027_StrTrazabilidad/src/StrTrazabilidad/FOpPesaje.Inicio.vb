@@ -29,6 +29,8 @@ Namespace StrTrazabilidad
                 End If
                 ' The states to choose for an article that has none (EstadoActual takes the initial).
                 If CoEstado.Items.Count = 0 Then CoEstado.Items.AddRange({"Fresco", "Congelado"})
+                ' A reception starts on the state its wizard chose (F/C, Recepcionar's _Estado).
+                If _Estado <> "" Then CoEstado.SelectedIndex = If(_Estado = "C", 1, 0)
                 ' Shipping an order: its lines are the articles to weigh; a reception: its purchase order's lines, or
                 ' the articles received (CH_RECEPCION) for an order made in the wizard (RellenaArticulos' Recepcion branch).
                 If _CodPedidoVenta <> "" OrElse _Operacion = TiposOperacion.Recepcion Then RellenaArticulos()
