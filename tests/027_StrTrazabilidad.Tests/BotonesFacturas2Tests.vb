@@ -77,6 +77,7 @@ Public Class BotonesFacturas2Tests
             Assert.Equal(400, Val(b.Valor("SELECT ImpBaseEur FROM DocOfeCCab WHERE Id=" & id)))
             Assert.Equal(Format(400, "0.00"), Texto(f, "TSL_Base"))
             Dim total = Format(CDbl(b.Valor("SELECT ImpTotalEur FROM DocOfeCCab WHERE Id=" & id)), "0.00")
+            Assert.Equal(Format(400 + Val(b.Valor("SELECT ImpIvaEur+ImpReEur FROM DocOfeCCab WHERE Id=" & id)), "0.00"), total)
             Assert.Equal(total, Texto(f, "TSL_Total"))
             Assert.Equal(total & " €", Texto(f, "LTotalEurCab"))
             ' Imprimir: one job, the offer counted as printed.
