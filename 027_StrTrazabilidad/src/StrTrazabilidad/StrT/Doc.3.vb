@@ -286,8 +286,8 @@ Namespace StrTrazabilidad.StrT
                 SQL = SQL & ",ImpIvaEur=ROUND(ImpBaseEur*TipoIva/100," & Gl_NDecimalesEur.ToString & ")"
                 SQL = SQL & ",ImpReMon=ROUND(ImpBaseMon*TipoRe/100," & NDecimalesMon.ToString & ")"
                 SQL = SQL & ",ImpReEur=ROUND(ImpBaseEur*TipoRe/100," & Gl_NDecimalesEur.ToString & ")"
-                SQL = SQL & ",ImpIrpfMon=ROUND(ImpBaseMon*COALESCE(TipoIrpf,0)/100," & NDecimalesMon.ToString & ")"
-                SQL = SQL & ",ImpIrpfEur=ROUND(ImpBaseEur*COALESCE(TipoIrpf,0)/100," & Gl_NDecimalesEur.ToString & ")"
+                SQL = SQL & ",ImpIrpfMon=ROUND(ImpBaseMon*TipoIrpf/100," & NDecimalesMon.ToString & ")"
+                SQL = SQL & ",ImpIrpfEur=ROUND(ImpBaseEur*TipoIrpf/100," & Gl_NDecimalesEur.ToString & ")"
                 SQL = SQL & " WHERE Id=" & _Id.ToString
                 _Sesion.Db.EjecutarSql(SQL, False)
 

@@ -283,7 +283,7 @@ Partial Public Class Doc
             ' stays 15.855.
             sSql = sSql & " ImpIvaMon=TipoIva*ImpBaseMon/100"
             sSql = sSql & ",ImpReMon=TipoRe*ImpBaseMon/100"
-            sSql = sSql & ",ImpIrpfMon=COALESCE(TipoIrpf,0)*ImpBaseMon/100"
+            sSql = sSql & ",ImpIrpfMon=TipoIrpf*ImpBaseMon/100"
             sSql = sSql & " WHERE ID=" & _Id.ToString
             _Sesion.Db.EjecutarSql(sSql)
 
