@@ -9,12 +9,6 @@ Imports System.IO
 ''' </summary>
 Public Class AlbaranesMenusTests
 
-    ' An input box (VB's InputBox or SW's XF_Inputbox) answered with a text.
-    Private Shared Sub Responder(w As Form, texto As String)
-        CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
-        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
-    End Sub
-
     ' Supplier PM1 and, through FMain's Compras › Pedidos › Nuevo pedido, an order of it (series
     ' A); then FMain's list of purchase orders with that order selected.
     Private Shared Function ListaConPedido(b As Base027, ByRef cod As String) As Form

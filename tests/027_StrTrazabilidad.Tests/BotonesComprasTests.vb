@@ -7,10 +7,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class BotonesComprasTests
 
-    Private Shared Function Texto(f As Form, nombre As String) As Control
-        Return DirectCast(Base027.Ctl(f, nombre), Control)
-    End Function
-
     ' Supplier H3P (internal-supplier type PI), internal third party H3I (type CI) and the purchase
     ' delivery note H33-1 of H3P, without lines.
     Private Shared Function Documento(b As Base027) As String
@@ -51,11 +47,11 @@ Public Class BotonesComprasTests
                     For Each par In {({"BFechaPedido", "TFechaPedido", "03/12/2026"}), ({"BFechaEntrega", "TFechaEntrega", "05/12/2026"})}
                         Dim fecha = par(2)
                         b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(c)
-                                                                      Texto(c, "TFecha").Text = fecha
+                                                                      Ctrl(c, "TFecha").Text = fecha
                                                                       Base027.Clic(Base027.Ctl(c, "BAceptar"))
                                                                   End Sub
                         Base027.Clic(Base027.Ctl(e, par(0)))
-                        vistos.Add(Texto(e, par(1)).Text)
+                        vistos.Add(Ctrl(e, par(1)).Text)
                     Next
                     ' Lugar de entrega: the delegation picked from the company's delegations.
                     b.Dialogos.Acciones("FGridLista") = Sub(f)
@@ -65,16 +61,16 @@ Public Class BotonesComprasTests
                                                             Base027.Llamar(f, "PulsarAceptar")
                                                         End Sub
                     Base027.Clic(Base027.Ctl(e, "BDelEntrega"))
-                    vistos.Add(Texto(e, "TDelEntrega").Text)
+                    vistos.Add(Ctrl(e, "TDelEntrega").Text)
                     ' Departamento: shown for a supplier of type PI; the internal third party picked.
-                    vistos.Add(Texto(e, "BTerceroInterno").Visible.ToString)
+                    vistos.Add(Ctrl(e, "BTerceroInterno").Visible.ToString)
                     b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                            Texto(s, "TFiltro").Text = "H3I"
+                                                            Ctrl(s, "TFiltro").Text = "H3I"
                                                             Base027.Llamar(s, "Aceptar")
                                                             s.DialogResult = DialogResult.OK
                                                         End Sub
                     Base027.Clic(Base027.Ctl(e, "BTerceroInterno"))
-                    vistos.Add(Texto(e, "TTerceroInterno").Text)
+                    vistos.Add(Ctrl(e, "TTerceroInterno").Text)
                     ' Condiciones: one of the predefined conditions, by its text.
                     b.Dialogos.Acciones("FGrDatos") = Sub(g)
                                                           Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
@@ -82,7 +78,7 @@ Public Class BotonesComprasTests
                                                           Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
                                                       End Sub
                     Base027.Clic(Base027.Ctl(e, "BCondiciones"))
-                    vistos.Add(Texto(e, "TCondiciones").Text)
+                    vistos.Add(Ctrl(e, "TCondiciones").Text)
                 End Sub)
             Assert.True({"03/12/2026", "05/12/2026", "01", "True", "H3I", "Entrega en muelle"}.SequenceEqual(vistos), String.Join("|", vistos) & " / " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
@@ -107,8 +103,8 @@ Public Class BotonesComprasTests
                     Dim registrar As Action(Of Form) = Nothing
                     registrar = Sub(i)
                                     ' Caught while its Load still has the picker open: later then.
-                                    If Texto(i, "LIncidencia").Text = "" Then b.Dialogos.Acciones("FrmIncidencia") = registrar : Return
-                                    Texto(i, "TValor").Text = "9"
+                                    If Ctrl(i, "LIncidencia").Text = "" Then b.Dialogos.Acciones("FrmIncidencia") = registrar : Return
+                                    Ctrl(i, "TValor").Text = "9"
                                     Base027.Clic(Base027.Ctl(i, "BAceptar"))
                                 End Sub
                     b.Dialogos.Acciones("FrmIncidencia") = registrar
@@ -116,9 +112,9 @@ Public Class BotonesComprasTests
                     vistos.Add(b.Valor("SELECT TIPO || '|' || CODIGO || '|' || INCIDENCIA || '|' || VALOR FROM TB_INCIDEN WHERE ID='" & cod & "'"))
                     ' (F5) Refrescar datos: the document read again.
                     b.Sql("UPDATE " & StrTrazabilidad.StrT.Doc.AlbC.Tabla() & " SET REF_TERCERO='R2' WHERE COD_PEDIDO='" & cod & "'")
-                    vistos.Add(Texto(e, "TRefTercero").Text)
+                    vistos.Add(Ctrl(e, "TRefTercero").Text)
                     Base027.Clic(Base027.Ctl(e, "TSB_Rellenar"))
-                    vistos.Add(Texto(e, "TRefTercero").Text)
+                    vistos.Add(Ctrl(e, "TRefTercero").Text)
                     ' Cancelar: the note has no lines, its deletion is offered (Yes, with its incidences), the editor closes.
                     b.Dialogos.Respuesta = DialogResult.Yes
                     Base027.Clic(Base027.Ctl(e, "TSB_Cancelar"))
@@ -138,7 +134,7 @@ Public Class BotonesComprasTests
             Base027.Clic(Base027.Ctl(m, "ComprasListaDePedidosMenuItem"))
             Dim l = Base027.Abierto("FAlbCLista")
             Assert.True(l IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
-            Texto(l, "TTercero").Text = "H3P"
+            Ctrl(l, "TTercero").Text = "H3P"
             Base027.Llamar(l, "RellenaLV")
             Dim v = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
             Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = cod)
@@ -150,7 +146,7 @@ Public Class BotonesComprasTests
             Dim el = Base027.Abierto("FElementosLista")
             Assert.True(el IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
             Try
-                Assert.Equal(cod, Texto(el, "TPedidoCompra").Text)
+                Assert.Equal(cod, Ctrl(el, "TPedidoCompra").Text)
                 Assert.True(DirectCast(Base027.Ctl(el, "RaUbicaRecepcion"), RadioButton).Checked)
             Finally
                 el.Close()

@@ -7,27 +7,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class BotonesDocTests
 
-    ' A list window (FGrDatos) answered with the row of a code.
-    Private Shared Sub Elegir(b As Base027, codigo As String)
-        b.Dialogos.Acciones("FGrDatos") = Sub(g)
-                                              Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
-                                              lv.Items.Cast(Of ListViewItem).First(Function(x) x.Text = codigo).Selected = True
-                                              Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
-                                          End Sub
-    End Sub
-
-    ' The calendar (FrmPreguntarFecha) answered with a date.
-    Private Shared Sub Calendario(b As Base027, d As Date)
-        b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(f)
-                                                       DirectCast(Base027.Ctl(f, "TFecha"), Control).Text = Format(d, "d")
-                                                       f.DialogResult = DialogResult.OK
-                                                   End Sub
-    End Sub
-
-    Private Shared Function Texto(f As Form, nombre As String) As String
-        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
-    End Function
-
     ' A new supplier offer from FMain (Compras › Ofertas): the supplier, its centre and the date
     ' picked with the "..." buttons, then Últimos precios of the line's article for that supplier
     ' and centre, for the supplier and for anyone (purchase notes of two suppliers).
@@ -52,16 +31,16 @@ Public Class BotonesDocTests
             Dim f = Base027.Abierto("FDoc")
             ' Opciones › Actualizar datos: the suppliers kept by an earlier test are read again.
             Base027.Clic(Base027.Ctl(f, "ActualizarDatosMenuItem"))
-            Elegir(b, "H3A")
+            ElegirEnDatos(b, "H3A")
             Base027.Clic(Base027.Ctl(f, "BTercero"))
             Base027.Pausa()
             Assert.True("H3A" = Texto(f, "TTercero"), String.Join(vbLf, b.Dialogos.Vistos))
             Assert.Equal("Carnes H3A", Texto(f, "LTerceroNombre"))
-            Elegir(b, "02")
+            ElegirEnDatos(b, "02")
             Base027.Clic(Base027.Ctl(f, "BCentro"))
             Base027.Pausa()
             Assert.Equal("02", Texto(f, "TCentro"))
-            Calendario(b, New Date(2026, 12, 3))
+            Fecha(b, New Date(2026, 12, 3))
             Base027.Clic(Base027.Ctl(f, "BFecha"))
             Base027.Pausa()
             Assert.Equal(Format(New Date(2026, 12, 3), "d"), Texto(f, "TFecha"))
@@ -153,13 +132,13 @@ Public Class BotonesDocTests
             Dim l = Base027.Abierto("FDepoDoc")
             For Each p In {"BTipoTercero|H3C|TTipoTercero", "BTercero|H3D|TTercero", "BTipoDepo|H3|TTipoDepo", "BTipoMov|E|TTipoMov"}
                 Dim c = p.Split("|"c)
-                Elegir(b, c(1))
+                ElegirEnDatos(b, c(1))
                 Base027.Clic(Base027.Ctl(l, c(0)))
                 Base027.Pausa()
                 Assert.True(c(1) = Texto(l, c(2)), p & ": " & String.Join(vbLf, b.Dialogos.Vistos))
             Next
             For Each n In {0, 1, 2, 3}
-                Calendario(b, Today.AddDays(n))
+                Fecha(b, Today.AddDays(n))
                 Base027.Clic(Base027.Ctl(l, "BFecha_" & n))
                 Base027.Pausa()
                 Assert.Equal(Format(Today.AddDays(n), "d"), Texto(l, "TFecha_" & n))

@@ -7,16 +7,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class BotonesFacturas2Tests
 
-    Private Shared Function Texto(f As Object, nombre As String) As String
-        Return CStr(Base027.Ctl(f, nombre).Text)
-    End Function
-
-    ' An input box (VB's InputBox or SW's XF_Inputbox) answered with a text.
-    Private Shared Sub Responder(w As Form, texto As String)
-        CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
-        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
-    End Sub
-
     ' A report of one section on a table (alias C) showing one field.
     Private Shared Sub Informe(b As Base027, codigo As String, tabla As String, campo As String)
         Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
@@ -26,13 +16,6 @@ Public Class BotonesFacturas2Tests
         b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('" & codigo & "', 'Informe " & codigo & "', 'Varios', 1, 0, 0, 1, 1, 'DX')")
         b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('" & codigo & "', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'C." & campo & "', '" & tabla & " C', 'C." & campo & "', 1)")
         b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('" & codigo & "', 1, 1, 1, 'C', '" & campo & "', 1, 0, 0, 0)")
-    End Sub
-
-    Private Shared Sub Esperar(antes As Integer, n As Integer)
-        Dim fin = Now.AddSeconds(30)
-        Do While Base027.Trabajos() < antes + n AndAlso Now < fin
-            Base027.Pausa(500)
-        Loop
     End Sub
 
     ' A new supplier offer from FMain (Compras › Ofertas): entering a line shows its article's last
@@ -82,7 +65,7 @@ Public Class BotonesFacturas2Tests
             ' Imprimir: one job, the offer counted as printed.
             Dim antes = Base027.Trabajos()
             Base027.Clic(Base027.Ctl(f, "ImprimirToolStripMenuItem"))
-            Esperar(antes, 1)
+            Esperar(antes + 1)
             Assert.True(antes + 1 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("1", b.Valor("SELECT NumImpresiones FROM DocOfeCCab WHERE Id=" & id))
             ' Impresora: the print dialog, its settings kept for the next prints.

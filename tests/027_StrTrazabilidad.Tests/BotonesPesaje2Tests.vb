@@ -7,28 +7,6 @@ Imports System.IO
 ''' </summary>
 Public Class BotonesPesaje2Tests
 
-    ' A selection grid (FGridLista: master and label pickers) answered with the row holding a code.
-    Private Shared Sub ElegirEnLista(b As Base027, codigo As String)
-        b.Dialogos.Acciones("FGridLista") = Sub(f)
-                                                Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
-                                                Dim fila = Enumerable.Range(0, v.RowCount).FirstOrDefault(Function(i) v.GetDataRow(i).ItemArray.Any(Function(c) c.ToString = codigo))
-                                                v.ClearSelection()
-                                                v.FocusedRowHandle = fila
-                                                v.SelectRow(fila)
-                                                Base027.Llamar(f, "PulsarAceptar")
-                                            End Sub
-    End Sub
-
-    ' A text prompt answered and accepted.
-    Private Shared Sub Responder(w As Form, texto As String)
-        CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
-        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
-    End Sub
-
-    Private Shared Function Texto(f As Object, nombre As String) As String
-        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
-    End Function
-
     <Fact>
     Public Sub Pesaje_Ubicacion_EtiquetaTotales_UltimaPesada_PedidoActual_Piezas_Proveedor_Despiece()
         Using b As New Base027

@@ -15,10 +15,6 @@ Public Class BotonesPorcino2Tests
                                       End Sub
     End Sub
 
-    Private Shared Function Texto(f As Form, nombre As String) As String
-        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
-    End Function
-
     <Fact>
     Public Sub ListaDeMatanzaPorcino_ChecksMarcanYDesmarcanLaSeleccion()
         Using b As New Base027

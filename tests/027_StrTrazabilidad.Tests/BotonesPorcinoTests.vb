@@ -9,39 +9,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class BotonesPorcinoTests
 
-    ' The date box (FrmPreguntarFecha) answered with a day.
-    Private Shared Sub Fecha(b As Base027, dia As Date)
-        b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(w)
-                                                       DirectCast(Base027.Ctl(w, "TFecha"), Control).Text = Format(dia, "d")
-                                                       w.DialogResult = DialogResult.OK
-                                                   End Sub
-    End Sub
-
-    ' The selection grid of a master (FGridLista) answered with the row of a code.
-    Private Shared Sub ElegirEnLista(b As Base027, codigo As String)
-        b.Dialogos.Acciones("FGridLista") = Sub(f)
-                                                Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
-                                                Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = codigo)
-                                                v.ClearSelection()
-                                                v.FocusedRowHandle = fila
-                                                v.SelectRow(fila)
-                                                Base027.Llamar(f, "PulsarAceptar")
-                                            End Sub
-    End Sub
-
-    ' A selection list (FSeleccion) answered with what its filter finds.
-    Private Shared Sub ElegirFiltrando(b As Base027, filtro As String)
-        b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = filtro
-                                                Base027.Llamar(s, "Aceptar")
-                                                s.DialogResult = DialogResult.OK
-                                            End Sub
-    End Sub
-
-    Private Shared Function Texto(f As Form, nombre As String) As String
-        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
-    End Function
-
     <Fact>
     Public Sub ListaDeMatanzaPorcino_FiltraCopiaImprimeYCambiaArticulos()
         Using b As New Base027
@@ -71,10 +38,10 @@ Public Class BotonesPorcinoTests
                     vistos.Add("desde=" & (Texto(f, "TFecha_0") = Format(Today.AddDays(-1), "d")))
                     Fecha(b, Today)
                     Base027.Clic(Base027.Ctl(f, "BFecha_1"))
-                    ElegirEnLista(b, "GB1")
+                    ElegirCodigo(b, "GB1")
                     Base027.Clic(Base027.Ctl(f, "BTercero"))
                     vistos.Add("tercero=" & Texto(f, "TCodTercero"))
-                    ElegirFiltrando(b, "CANALB")
+                    Elegir(b, "CANALB")
                     Base027.Clic(Base027.Ctl(f, "BArticulo"))
                     vistos.Add("articulo=" & Texto(f, "TCodArticulo"))
                     Base027.Clic(Base027.Ctl(f, "BRellenar"))
@@ -147,13 +114,13 @@ Public Class BotonesPorcinoTests
                             Sub(r)
                                 Fecha(b, Today.AddDays(1))
                                 Base027.Clic(Base027.Ctl(r, "BFecha"))
-                                ElegirEnLista(b, "GB1")
+                                ElegirCodigo(b, "GB1")
                                 Base027.Clic(Base027.Ctl(r, "BProveedor"))
-                                ElegirEnLista(b, "PB")
+                                ElegirCodigo(b, "PB")
                                 Base027.Clic(Base027.Ctl(r, "BTipoMat"))
-                                ElegirEnLista(b, "PRB")
+                                ElegirCodigo(b, "PRB")
                                 Base027.Clic(Base027.Ctl(r, "BTteTipo"))
-                                ElegirFiltrando(b, "TB1")
+                                Elegir(b, "TB1")
                                 Base027.Clic(Base027.Ctl(r, "BTteCodigo"))
                                 vistos.Add(Texto(r, "TFecha") & "|" & Texto(r, "TTercero") & "|" & Texto(r, "TTipoMat") & "|" & Texto(r, "LTteTipo") & "|" & Texto(r, "TTteCodigo") & "|" & Texto(r, "LTteCodigoNombre"))
                                 DirectCast(Base027.Ctl(r, "TUds"), TextBox).Text = "2"
@@ -170,9 +137,9 @@ Public Class BotonesPorcinoTests
                                 ' Líneas › Nuevo: a detail of this line, its origin party, type and centre from their "...".
                                 b.Dialogos.Acciones("FMatanzaPorcinoPlanifDetalle") =
                                     Sub(d)
-                                        ElegirEnLista(b, "PRB")
+                                        ElegirCodigo(b, "PRB")
                                         Base027.Clic(Base027.Ctl(d, "BTipoTercero"))
-                                        ElegirFiltrando(b, "GB2")
+                                        Elegir(b, "GB2")
                                         Base027.Clic(Base027.Ctl(d, "BTercero"))
                                         b.Dialogos.Acciones("FGrDatos") = Sub(w)
                                                                               Dim lv = DirectCast(Base027.Ctl(w, "LV"), ListView)
@@ -250,14 +217,6 @@ Public Class BotonesPorcinoTests
         End Using
     End Sub
 
-    ' An input box (SW's XF_Inputbox) answered with a text.
-    Private Shared Sub Responder(b As Base027, texto As String)
-        b.Dialogos.Acciones("XF_Inputbox") = Sub(w)
-                                                 CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
-                                                 w.AcceptButton.PerformClick()
-                                             End Sub
-    End Sub
-
     Private Shared Function Articulos(f As Form) As String
         Return String.Join(",", DirectCast(Base027.Ctl(f, "LVArticulos"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text).Where(Function(c) c.EndsWith("B")))
     End Function
@@ -287,23 +246,23 @@ Public Class BotonesPorcinoTests
                 b.Dialogos.Acciones("FOpPesaje") =
                     Sub(f)
                         ' Datos › Seleccionar familia, then the cutting's "...".
-                        ElegirEnLista(b, "FB1")
+                        ElegirCodigo(b, "FB1")
                         Base027.Clic(Base027.Ctl(f, "SeleccionarFamiliaToolStripMenuItem"))
                         vistos.Add("familia=" & Articulos(f))
-                        ElegirFiltrando(b, "DB1")
+                        Elegir(b, "DB1")
                         Base027.Clic(Base027.Ctl(f, "BDespiece"))
                         vistos.Add("despiece=" & Texto(f, "TDespiece") & ":" & Articulos(f))
-                        ElegirFiltrando(b, "DB2")
+                        Elegir(b, "DB2")
                         Base027.Clic(Base027.Ctl(f, "SeleccionarDespieceMenuItem"))
                         vistos.Add("despiece=" & Texto(f, "TDespiece") & ":" & Articulos(f))
                         ' The article's "...".
-                        ElegirFiltrando(b, "LOMOB")
+                        Elegir(b, "LOMOB")
                         Base027.Clic(Base027.Ctl(f, "BCodArticulo"))
                         vistos.Add("articulo=" & Texto(f, "TCodArticulo") & ":" & Texto(f, "LNombreArticulo"))
                         ' Lot, brand and slaughter date.
                         Responder(b, "77")
                         Base027.Clic(Base027.Ctl(f, "BLote"))
-                        ElegirEnLista(b, "MB")
+                        ElegirCodigo(b, "MB")
                         Base027.Clic(Base027.Ctl(f, "BMarca"))
                         Fecha(b, Today.AddDays(-2))
                         Base027.Clic(Base027.Ctl(f, "BFechaMatanza"))
@@ -311,7 +270,7 @@ Public Class BotonesPorcinoTests
                         ' The same from the Datos menu.
                         Responder(b, "78")
                         Base027.Clic(Base027.Ctl(f, "CambiarLoteToolStripMenuItem"))
-                        ElegirEnLista(b, "MB2")
+                        ElegirCodigo(b, "MB2")
                         Base027.Clic(Base027.Ctl(f, "CambiarMarcaToolStripMenuItem"))
                         Fecha(b, Today.AddDays(-3))
                         Base027.Clic(Base027.Ctl(f, "CambiarFechaMatanzaMenuItem"))

@@ -29,11 +29,7 @@ Public Class BotonesTerceros2Tests
 
     ' A "..." clicked and its list (FGrDatos) answered with the row of a code; the box's text after.
     Private Shared Function Elegir(b As Base027, f As Form, boton As String, codigo As String) As String
-        b.Dialogos.Acciones("FGrDatos") = Sub(g)
-                                              Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
-                                              lv.Items.Cast(Of ListViewItem).First(Function(x) x.Text = codigo).Selected = True
-                                              Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
-                                          End Sub
+        ElegirEnDatos(b, codigo)
         Base027.Clic(Base027.Ctl(f, boton))
         Base027.Pausa()
         Return DirectCast(Base027.Ctl(f, "T" & boton.Substring(1)), Control).Text

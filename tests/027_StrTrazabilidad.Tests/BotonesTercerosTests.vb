@@ -52,28 +52,13 @@ Public Class BotonesTercerosTests
     ' A "..." clicked, its selection window (a list with a search box, or a master's grid)
     ' answered with the row of a code.
     Private Shared Sub Pulsar(b As Base027, f As Form, boton As String, codigo As String)
-        b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = codigo
-                                                Base027.Llamar(s, "Aceptar")
-                                                s.DialogResult = DialogResult.OK
-                                            End Sub
-        b.Dialogos.Acciones("FGridLista") = Sub(g)
-                                                Dim v = DirectCast(Base027.Ctl(g, "_StrGrid"), DorraLor.XtraGridManager).GridV
-                                                Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = codigo)
-                                                v.ClearSelection()
-                                                v.FocusedRowHandle = fila
-                                                v.SelectRow(fila)
-                                                Base027.Llamar(g, "PulsarAceptar")
-                                            End Sub
+        Elegir(b, codigo)
+        ElegirCodigo(b, codigo)
         Base027.Clic(Base027.Ctl(f, boton))
         Base027.Pausa()
         b.Dialogos.Acciones.Remove("FSeleccion")
         b.Dialogos.Acciones.Remove("FGridLista")
     End Sub
-
-    Private Shared Function Texto(f As Form, nombre As String) As String
-        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
-    End Function
 
     ' Each "..." of the card writes the code picked in its box, and Aceptar saves them all.
     <Fact>

@@ -37,14 +37,6 @@ Public Class BotonesVacuno2Tests
         Return DirectCast(Base027.Ctl(f, n), Control)
     End Function
 
-    ' The input box (XF_Inputbox) answered with a text.
-    Private Shared Sub Responder(b As Base027, texto As String)
-        b.Dialogos.Acciones("XF_Inputbox") = Sub(x)
-                                                 DirectCast(Base027.Ctl(x, "TRespuesta"), TextBox).Text = texto
-                                                 Base027.Clic(Base027.Ctl(x, "BAceptar"))
-                                             End Sub
-    End Sub
-
     ' Grading (INICIAR:MATANZA:VACUNO:CLASIFICACION): the age class picked for a 30-month animal
     ' brings its article; weighed in halves, the gross and tare are their sums; the Pendiente counter, clicked, counts a new animal; with Solicitar nº de la
     ' canal, Grabar asks the number and brings that carcass; the age class is saved.

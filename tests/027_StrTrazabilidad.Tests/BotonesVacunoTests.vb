@@ -33,10 +33,6 @@ Public Class BotonesVacunoTests
         Return DirectCast(DirectCast(Base027.Ctl(f, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView, GridView)
     End Function
 
-    Private Shared Function Texto(f As Form, nombre As String) As String
-        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
-    End Function
-
     ' The master screen (FMaestro) a click opens, as its title and record count; closed and disposed,
     ' since a master keeps its closed screen, with the filter it was opened with, for the next call.
     Private Shared Sub Maestro(b As Base027, vistos As List(Of String), f As Form, control As String)
@@ -48,34 +44,6 @@ Public Class BotonesVacunoTests
                                           End Sub
         Base027.Clic(Base027.Ctl(f, control))
         Base027.Pausa(800)
-    End Sub
-
-    ' The selection grid of a master (FGridLista) answered with the row of one code.
-    Private Shared Sub ElegirEnLista(b As Base027, codigo As String)
-        b.Dialogos.Acciones("FGridLista") = Sub(f)
-                                                Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
-                                                Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = codigo)
-                                                v.ClearSelection()
-                                                v.FocusedRowHandle = fila
-                                                v.SelectRow(fila)
-                                                Base027.Llamar(f, "PulsarAceptar")
-                                            End Sub
-    End Sub
-
-    ' The calendar (FrmPreguntarFecha) answered with a date.
-    Private Shared Sub Fecha(b As Base027, dia As Date)
-        b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(f)
-                                                       DirectCast(Base027.Ctl(f, "TFecha"), Control).Text = Format(dia, "d")
-                                                       f.DialogResult = DialogResult.OK
-                                                   End Sub
-    End Sub
-
-    ' The input box (XF_Inputbox) answered with a text.
-    Private Shared Sub Responder(b As Base027, texto As String)
-        b.Dialogos.Acciones("XF_Inputbox") = Sub(x)
-                                                 DirectCast(Base027.Ctl(x, "TRespuesta"), TextBox).Text = texto
-                                                 Base027.Clic(Base027.Ctl(x, "BAceptar"))
-                                             End Sub
     End Sub
 
     ' Lots list (Doc.MatV.Partidas.PantallaLista): the farmer's "..." and the date's calendar fill
@@ -93,17 +61,17 @@ Public Class BotonesVacunoTests
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
-                    ElegirEnLista(b, "H33A")
+                    ElegirCodigo(b, "H33A")
                     Base027.Clic(Base027.Ctl(lista, "BTercero"))
                     Fecha(b, Today)
                     Base027.Clic(Base027.Ctl(lista, "BFechaDesde"))
                     vistos.Add(Texto(lista, "TTercero") & "|" & Texto(lista, "LTercero") & "|" & Texto(lista, "TFechaDesde"))
                     ' The other pickers and calendars of the filter fill their boxes.
-                    ElegirEnLista(b, "H3T")
+                    ElegirCodigo(b, "H3T")
                     Base027.Clic(Base027.Ctl(lista, "BTipo"))
-                    ElegirEnLista(b, "H33B")
+                    ElegirCodigo(b, "H33B")
                     Base027.Clic(Base027.Ctl(lista, "BEntradorCodigo"))
-                    ElegirEnLista(b, "H3T")
+                    ElegirCodigo(b, "H3T")
                     Base027.Clic(Base027.Ctl(lista, "BEntradorTipo"))
                     vistos.Add(Texto(lista, "TTipo") & "|" & Texto(lista, "LTipo") & "|" & Texto(lista, "TEntradorCodigo") & "|" & Texto(lista, "TEntradorTipo"))
                     Dim fechas As New List(Of String)
@@ -220,9 +188,9 @@ Public Class BotonesVacunoTests
                     Base027.Clic(Base027.Ctl(r, "AnularClasificaciónDelÚltimoToolStripMenuItem"))
                     vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Select(Function(x) If(x.Contains("Sólo el usuario STR"), "sólo STR", x)))
                     ' The other pickers and calendars of the filter fill their boxes.
-                    ElegirEnLista(b, "H33C")
+                    ElegirCodigo(b, "H33C")
                     Base027.Clic(Base027.Ctl(r, "BTercero"))
-                    ElegirEnLista(b, "H3R")
+                    ElegirCodigo(b, "H3R")
                     Base027.Clic(Base027.Ctl(r, "BTipo"))
                     For Each p In {"BRaza|Raza 33", "BArticulo|Vaca 33", "BPaisOrigen|Pais 33", "BPaisCrianza|Pais 33"}
                         Dim bp = p.Split("|"c)
@@ -280,10 +248,10 @@ Public Class BotonesVacunoTests
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartida") =
                 Sub(p)
-                    ElegirEnLista(b, "H3P")
+                    ElegirCodigo(b, "H3P")
                     Base027.Clic(Base027.Ctl(p, "BTipoTercero"))
                     vistos.Add(Texto(p, "LTipoTercero") & "|" & Texto(p, "LTipoTerceroNombre"))
-                    ElegirEnLista(b, "H3P")
+                    ElegirCodigo(b, "H3P")
                     Base027.Clic(Base027.Ctl(p, "BTteTipo"))
                     vistos.Add(Texto(p, "LTteTipo") & "|" & Texto(p, "LTteTipoNombre"))
                     ' The third party's, the broker's and the carrier's codes from the suppliers of the
@@ -296,7 +264,7 @@ Public Class BotonesVacunoTests
                                                             End Sub
                         Base027.Clic(Base027.Ctl(p, c))
                     Next
-                    ElegirEnLista(b, "H3P")
+                    ElegirCodigo(b, "H3P")
                     Base027.Clic(Base027.Ctl(p, "BEntradorTipo"))
                     Fecha(b, Today.AddDays(3))
                     Base027.Clic(Base027.Ctl(p, "BFechaCierre"))
@@ -360,7 +328,7 @@ Public Class BotonesVacunoTests
                     Dim talon = DirectCast(Base027.Ctl(p, "BImprimirTalon"), Button)
                     Dim trabajos = Base027.Trabajos()
                     Base027.Clic(talon)
-                    Esperar(b, trabajos + 1)
+                    Esperar(trabajos + 1)
                     vistos.Add(talon.Visible & "|" & (Base027.Trabajos() > trabajos))
                     p.Close()
                 End Sub
@@ -391,7 +359,7 @@ Public Class BotonesVacunoTests
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatPPreciosPrimera") =
                 Sub(f)
-                    ElegirEnLista(b, "H33F")
+                    ElegirCodigo(b, "H33F")
                     Base027.Clic(Base027.Ctl(f, "BCliente"))
                     Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
                     vistos.Add(Texto(f, "TCliente") & "|" & String.Join(",", DirectCast(Base027.Ctl(f, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text)))
@@ -472,16 +440,9 @@ Public Class BotonesVacunoTests
     Private Shared Function Impresos(b As Base027, f As Form, control As String, n As Integer) As String
         Dim antes = Base027.Trabajos()
         Base027.Clic(Base027.Ctl(f, control))
-        Esperar(b, antes + n)
+        Esperar(antes + n)
         Return control & If(Base027.Trabajos() - antes >= n, "", " sin imprimir")
     End Function
-
-    Private Shared Sub Esperar(b As Base027, trabajos As Integer)
-        Dim fin = Now.AddSeconds(20)
-        Do While Base027.Trabajos() < trabajos AndAlso Now < fin
-            Base027.Pausa(500)
-        Loop
-    End Sub
 
     ' The report chosen among those the filter names (FSeleccionaInforme).
     Private Shared Sub ElegirInforme(b As Base027, codigo As String)

@@ -5,25 +5,6 @@
 ''' </summary>
 Public Class BotonesVariosTests
 
-    ' A pick list (FSeleccion) answered with the row the filter leaves.
-    Private Shared Sub Elegir(b As Base027, filtro As String)
-        b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = filtro
-                                                Base027.Llamar(s, "Aceptar")
-                                                s.DialogResult = DialogResult.OK
-                                            End Sub
-    End Sub
-
-    ' A text prompt answered (its default kept when texto is Nothing) and accepted.
-    Private Shared Sub Responder(w As Form, texto As String)
-        If texto IsNot Nothing Then CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
-        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
-    End Sub
-
-    Private Shared Function Texto(f As Object, nombre As String) As String
-        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
-    End Function
-
     <Fact>
     Public Sub Tarifas_Filtros_Precios_Copia_Baja_Historico_Borrado()
         Using b As New Base027

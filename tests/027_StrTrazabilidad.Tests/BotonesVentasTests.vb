@@ -9,39 +9,6 @@ Imports System.IO
 ''' </summary>
 Public Class BotonesVentasTests
 
-    Private Shared Function Texto(f As Form, nombre As String) As String
-        Return DirectCast(Base027.Ctl(f, nombre), Control).Text
-    End Function
-
-    ' A selection grid (FGridLista: third-party, type and master pickers) answered with the row holding a code.
-    Private Shared Sub ElegirEnLista(b As Base027, codigo As String)
-        b.Dialogos.Acciones("FGridLista") = Sub(f)
-                                                Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
-                                                Dim fila = Enumerable.Range(0, v.RowCount).FirstOrDefault(Function(i) v.GetDataRow(i).ItemArray.Any(Function(c) c.ToString = codigo))
-                                                v.ClearSelection()
-                                                v.FocusedRowHandle = fila
-                                                v.SelectRow(fila)
-                                                Base027.Llamar(f, "PulsarAceptar")
-                                            End Sub
-    End Sub
-
-    ' The staff pickers (SW's FSeleccion) answered with the code typed in their search box.
-    Private Shared Sub ElegirPersonal(b As Base027, codigo As String)
-        b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = codigo
-                                                Base027.Llamar(s, "Aceptar")
-                                                s.DialogResult = DialogResult.OK
-                                            End Sub
-    End Sub
-
-    ' The calendar (FrmPreguntarFecha) answered with a date.
-    Private Shared Sub Fecha(b As Base027, d As Date)
-        b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(f)
-                                                       DirectCast(Base027.Ctl(f, "TFecha"), Control).Text = Format(d, "d")
-                                                       f.DialogResult = DialogResult.OK
-                                                   End Sub
-    End Sub
-
     ' Customer type H3C, customers H3A (centres 0, 1) and H3B, agent H3G, delivery man H3R, route
     ' H3T, vehicle H3V; three orders: H3A centre 1 and centre 0 on the 3rd, H3B on the 4th, all of
     ' agent H3G. Then FMain's Ventas › Albaranes › Lista.
@@ -96,7 +63,7 @@ Public Class BotonesVentasTests
                                                   Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
                                               End Sub
             Base027.Clic(Base027.Ctl(l, "BCentro"))
-            ElegirPersonal(b, "H3G")
+            Elegir(b, "H3G")
             Base027.Clic(Base027.Ctl(l, "BAgente"))
             Fecha(b, #12/3/2026#)
             Base027.Clic(Base027.Ctl(l, "BFEntregaIni"))
@@ -112,10 +79,10 @@ Public Class BotonesVentasTests
             Assert.Equal({p(0), p(1)}, Filas(l).OrderBy(Function(c) c).ToArray)
             ' The other representatives, the delivery man, the route and the other dates.
             For Each bt In {"BAgente2", "BAgente3", "BComercialInt"}
-                ElegirPersonal(b, "H3G")
+                Elegir(b, "H3G")
                 Base027.Clic(Base027.Ctl(l, bt))
             Next
-            ElegirPersonal(b, "H3R")
+            Elegir(b, "H3R")
             Base027.Clic(Base027.Ctl(l, "BRepart"))
             ElegirEnLista(b, "H3T")
             Base027.Clic(Base027.Ctl(l, "BRutas"))
@@ -183,7 +150,7 @@ Public Class BotonesVentasTests
             Dim a = Base027.Abierto("FAlbVAgruparEnFra")
             ElegirEnLista(b, "EUR")
             Base027.Clic(Base027.Ctl(a, "BDivisa"))
-            ElegirPersonal(b, "H3G")
+            Elegir(b, "H3G")
             Base027.Clic(Base027.Ctl(a, "BAgente"))
             Assert.True("EUR|H3G" = Texto(a, "TDivisa") & "|" & Texto(a, "TAgente"), String.Join(" / ", b.Dialogos.Vistos))
             a.Close()

@@ -7,18 +7,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class EnlacesAlbaranes2Tests
 
-    Private Shared Function Vista(f As Form) As GridView
-        Return DirectCast(Base027.Ctl(f, "GridView1"), GridView)
-    End Function
-
-    Private Shared Function Texto(f As Form, nombre As String) As Control
-        Return DirectCast(Base027.Ctl(f, nombre), Control)
-    End Function
-
-    Private Shared Sub Salir(c As Control)
-        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ' The codes of the grid's column 0, and the row of a code focused and selected.
     Private Shared Function Elegir(v As GridView, codigo As String) As List(Of String)
         Dim codigos = Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)(0).ToString & "|" & v.GetDataRow(i)(v.GetDataRow(i).Table.Columns.Count - 1).ToString).ToList
@@ -75,19 +63,19 @@ Public Class EnlacesAlbaranes2Tests
             Dim tipos As New List(Of String)
             ElegirEnLista(b, "J2P", tipos)
             Base027.Clic(Base027.Ctl(l, "BTipo"))
-            Assert.True("J2P|Proveedores J2" = Texto(l, "TTipo").Text & "|" & Texto(l, "LTipo").Text, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("J2P|Proveedores J2" = Ctrl(l, "TTipo").Text & "|" & Ctrl(l, "LTipo").Text, String.Join(" / ", b.Dialogos.Vistos))
             Assert.Contains("J2Q|Proveedores J2 bis", tipos)
             Assert.DoesNotContain(tipos, Function(t) t.StartsWith("J2C|"))
             ' A code typed takes the old name away; leaving the box names the new one.
-            Texto(l, "TTipo").Text = "J2Q"
-            Assert.Equal("", Texto(l, "LTipo").Text)
-            Salir(Texto(l, "TTipo"))
-            Assert.Equal("Proveedores J2 bis", Texto(l, "LTipo").Text)
-            Texto(l, "TTipo").Text = "J2P"
+            Ctrl(l, "TTipo").Text = "J2Q"
+            Assert.Equal("", Ctrl(l, "LTipo").Text)
+            Salir(Ctrl(l, "TTipo"))
+            Assert.Equal("Proveedores J2 bis", Ctrl(l, "LTipo").Text)
+            Ctrl(l, "TTipo").Text = "J2P"
             ' One supplier: its centre shown, picked from its own centres, and the list filtered.
-            Texto(l, "TTercero").Text = "J2A"
-            Salir(Texto(l, "TTercero"))
-            Assert.True(Texto(l, "BCentro").Visible AndAlso Texto(l, "TCentro").Visible)
+            Ctrl(l, "TTercero").Text = "J2A"
+            Salir(Ctrl(l, "TTercero"))
+            Assert.True(Ctrl(l, "BCentro").Visible AndAlso Ctrl(l, "TCentro").Visible)
             Dim centros As New List(Of String)
             b.Dialogos.Acciones("FGrDatos") = Sub(g)
                                                   Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
@@ -97,16 +85,16 @@ Public Class EnlacesAlbaranes2Tests
                                               End Sub
             Base027.Clic(Base027.Ctl(l, "BCentro"))
             Assert.True("01,02" = String.Join(",", centros), String.Join(",", centros) & " / " & String.Join(" / ", b.Dialogos.Vistos))
-            Assert.Equal("02", Texto(l, "TCentro").Text)
+            Assert.Equal("02", Ctrl(l, "TCentro").Text)
             Assert.Equal("J2-2", Pedidos(l))
             ' Two suppliers: no centre (hidden and emptied); the cost centre J2X picked filters.
-            Texto(l, "TTercero").Text = "J2A;J2B"
-            Salir(Texto(l, "TTercero"))
-            Assert.False(Texto(l, "BCentro").Visible)
-            Assert.Equal("", Texto(l, "TCentro").Text)
+            Ctrl(l, "TTercero").Text = "J2A;J2B"
+            Salir(Ctrl(l, "TTercero"))
+            Assert.False(Ctrl(l, "BCentro").Visible)
+            Assert.Equal("", Ctrl(l, "TCentro").Text)
             ElegirEnLista(b, "J2X", New List(Of String))
             Base027.Clic(Base027.Ctl(l, "BCentroCoste"))
-            Assert.Equal("J2X", Texto(l, "TCentroCoste").Text)
+            Assert.Equal("J2X", Ctrl(l, "TCentroCoste").Text)
             Assert.Equal("J2-1,J2-3", Pedidos(l))
         End Using
     End Sub

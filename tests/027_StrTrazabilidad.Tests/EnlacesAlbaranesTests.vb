@@ -10,15 +10,6 @@ Public Class EnlacesAlbaranesTests
 
     Private Shared ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "i32alb")
 
-    ' TB_CONFIG values for every user and workstation (Nothing deletes them), read again.
-    Private Shared Sub Parametros(b As Base027, ParamArray pv()() As String)
-        For Each p In pv
-            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='" & p(0) & "'")
-            If p(1) IsNot Nothing Then b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('" & p(0) & "', '" & p(1) & "', '*', '*', '*')")
-        Next
-        b.ST.Core.IniciarParametros = True
-    End Sub
-
     ' Customer CDA (EAN 8400000000031) with a note of 2 x 7 kg of article DA1, the company's EAN on
     ' its delegation; then FMain's Ventas › Albaranes › Lista with that note selected.
     Private Shared Function ListaConAlbaran(b As Base027, ByRef cod As String) As Form
@@ -175,12 +166,6 @@ Public Class EnlacesAlbaranesTests
                 docs.TablaAlbVCab = antes(0) : docs.TablaAlbVLin = antes(1) : docs.TablaAlbVRes = antes(2)
             End Try
         End Using
-    End Sub
-
-    ' An input box (SW's XF_Inputbox) answered with a text.
-    Private Shared Sub Responder(w As Form, texto As String)
-        CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
-        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
     End Sub
 
     <Fact>

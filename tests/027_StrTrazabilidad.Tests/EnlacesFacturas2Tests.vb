@@ -7,23 +7,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class EnlacesFacturas2Tests
 
-    ' A customer's closed note (FacturacionTests' set-up) invoiced by the program, and the list
-    ' opened from FMain on that customer.
-    Private Shared Function Lista(b As Base027, cliente As String, ByRef fra As String) As Form
-        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is StrTrazabilidad.FFrasLista OrElse TypeOf x Is StrTrazabilidad.FFra).ToArray
-            f.Close()
-        Next
-        Dim m = b.Mostrar(New LorvaRa.FMain)
-        Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, cliente}), String())
-        fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
-        Assert.NotEqual("", fra)
-        Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
-        Dim l = Base027.Abierto("FFrasLista")
-        DirectCast(Base027.Ctl(l, "TTercero"), TextBox).Text = cliente
-        Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
-        Return l
-    End Function
-
     ' A listing of sales invoices defined by the user shows in the Listado combo and the Informes
     ' menu; chosen, the grid shows its columns on the invoices the filters give, and the blank entry
     ' gives back the list's own. The Mantenimiento menu opens the articles and customers lists, and
@@ -34,7 +17,7 @@ Public Class EnlacesFacturas2Tests
             b.Sql("DELETE FROM D_Listados WHERE Codigo='LF2'")
             b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, ISql, Orden) VALUES ('LF2', 'Importes', 'FraV', 'SELECT COD_FACTURA,TOTAL_DIV FROM {C} {WFiltro}', 1)")
             Dim fra = ""
-            Dim l = Lista(b, "CLF2", fra)
+            Dim l = ListaFacturas(b, "CLF2", Nothing, fra)
             Dim g = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
             Dim co = DirectCast(Base027.Ctl(l, "CoLista"), ComboBox)
             Dim propias = g.Columns.Count
@@ -69,7 +52,7 @@ Public Class EnlacesFacturas2Tests
     Public Sub Factura_F5EditaLaLineaYRecalcula_SoloProvisional()
         Using b As New Base027
             Dim fra = ""
-            Dim l = Lista(b, "CED5", fra)
+            Dim l = ListaFacturas(b, "CED5", Nothing, fra)
             DirectCast(Base027.Ctl(l, "GridView1"), GridView).FocusedRowHandle = 0
             Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
             Dim f = Base027.Abierto("FFra")

@@ -7,20 +7,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class EnlacesFacturasTests
 
-    ' The list on a customer's invoice, as FacturasMenusTests opens it from FMain.
-    Private Shared Function Lista(b As Base027, cliente As String, ByRef fra As String) As Form
-        Dim args As Object() = {b, cliente, Nothing, ""}
-        Dim l = DirectCast(GetType(FacturasMenusTests).GetMethod("Lista", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, args), Form)
-        fra = CStr(args(3))
-        Return l
-    End Function
-
-    Private Shared Function Todas(l As Form) As GridView
-        Dim g = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
-        g.SelectAll()
-        Return g
-    End Function
-
     ' The file dialog (Mono's DialogForm) answered with a name, as the user types it and saves.
     Private Shared Sub Guardar(b As Base027, archivo As String)
         b.Dialogos.Acciones("DialogForm") = Sub(d)
@@ -48,7 +34,7 @@ Public Class EnlacesFacturasTests
     Public Sub Contabilizar_EscribeElAsientoYMarcaLaFactura()
         Using b As New Base027
             Dim fra = ""
-            Dim l = Lista(b, "CCON", fra)
+            Dim l = ListaFacturas(b, "CCON", Nothing, fra)
             ' The customer's account, on its centre (Datos.Terceros.DimeCuentaCliente).
             ' The accounts ColocarCuentas puts on the invoice: the customer's (on its centre), the
             ' article's sales account, the default one and the VAT account of
@@ -90,7 +76,7 @@ Public Class EnlacesFacturasTests
         Using b As New Base027
             b.Empresa2()
             Dim fra = ""
-            Dim l = Lista(b, "CMOV", fra)
+            Dim l = ListaFacturas(b, "CMOV", Nothing, fra)
             Dim elegir = Function(empresa As String) New Action(Of Form)(Sub(f)
                                                                             Dim lv = CerradorDialogos.Todos(f).OfType(Of ListView).First
                                                                             lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = empresa).Selected = True
@@ -117,7 +103,7 @@ Public Class EnlacesFacturasTests
     Public Sub FiltrosExportacionYDelegacion()
         Using b As New Base027
             Dim fra = ""
-            Dim l = Lista(b, "CFIL", fra)
+            Dim l = ListaFacturas(b, "CFIL", Nothing, fra)
             Dim g = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
             Dim exp = DirectCast(Base027.Ctl(l, "CoExportacion"), ComboBox)
             b.Sql("UPDATE TB_CABFACT SET FECHA_EXP=GETDATE() WHERE COD_FACTURA='" & fra & "'")
@@ -142,7 +128,7 @@ Public Class EnlacesFacturasTests
     Public Sub PanelDeVinculos_MuestraLosDeLaFacturaActual()
         Using b As New Base027
             Dim fra = ""
-            Dim l = Lista(b, "CVIN", fra)
+            Dim l = ListaFacturas(b, "CVIN", Nothing, fra)
             DirectCast(Base027.Ctl(l, "GridView1"), GridView).FocusedRowHandle = 0
             Dim sc = DirectCast(Base027.Ctl(l, "SplitCCabVinculos"), DevExpress.XtraEditors.SplitContainerControl)
             Assert.Equal(0, sc.Panel2.Controls.Count)

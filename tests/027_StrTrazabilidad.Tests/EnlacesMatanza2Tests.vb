@@ -15,11 +15,6 @@ Public Class EnlacesMatanza2Tests
         Return id
     End Function
 
-    ' The control's own event, as the user raises it (leaving the box).
-    Private Shared Sub Dejar(c As Control)
-        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Shared Function Elementos(co As ComboBox) As String
         Return String.Join(",", co.Items.Cast(Of Object).Select(Function(i) i.ToString).Where(Function(s) s.StartsWith("9")))
     End Function
@@ -54,7 +49,7 @@ Public Class EnlacesMatanza2Tests
                     pais.Text = "ES"
                     vistos.Add(Elementos(co))
                     pais.Text = "Z6"
-                    Dejar(pais)
+                    Salir(pais)
                     vistos.Add(DirectCast(Base027.Ctl(l, "LPaisOri"), Label).Text)
                     Base027.Clic(Base027.Ctl(l, "BCodArticulo"))
                     Dim art = DirectCast(Base027.Ctl(l, "TCodArticulo"), TextBox)

@@ -23,13 +23,6 @@ Public Class EnlacesMatanzaTests
         GetType(Control).GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    Private Shared Sub Responder(b As Base027, texto As String)
-        b.Dialogos.Acciones("XF_Inputbox") = Sub(i)
-                                                 DirectCast(Base027.Ctl(i, "TRespuesta"), TextBox).Text = texto
-                                                 Base027.Clic(Base027.Ctl(i, "BAceptar"))
-                                             End Sub
-    End Sub
-
     ' The animal's card: a farm code gives its farmer (an unknown one leaves the code), the
     ' underlined "Ganadero crianza" opens the farmer's card, and an intervened carcass shows its
     ' flag and can be released (Liberar is off until then); the incidences are copied as a list.

@@ -5,15 +5,6 @@
 ''' </summary>
 Public Class EnlacesTercerosTests
 
-    Private Shared Function Lista(b As Base027, cod As String) As StrTrazabilidad.FTercerosLista
-        Dim f = b.Mostrar(New StrTrazabilidad.FTercerosLista)
-        f.CoBloqueo.SelectedIndex = 2
-        f.TFiltro.Text = cod
-        Base027.Llamar(f, "RellenaLV")
-        Assert.Equal(1, f.GridView2.RowCount)
-        Return f
-    End Function
-
     Private Shared Sub Tercero(b As Base027, cod As String, Optional columnas As String = "", Optional valores As String = "")
         b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & cod & "'")
         b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION" & columnas & ") VALUES ('" & cod & "','Tercero " & cod & "','A'" & valores & ")")
@@ -25,7 +16,7 @@ Public Class EnlacesTercerosTests
     Public Sub Lista_TiposBasicosYEstadistica()
         Using b As New Base027
             Tercero(b, "T940")
-            Dim f = Lista(b, "T940")
+            Dim f = ListaTerceros(b, "T940")
             Dim maestro As Object = Nothing
             b.Dialogos.Acciones("FMaestro") = Sub(d)
                                                   maestro = DirectCast(d, NorsaNia.FMaestro).Z_Maestro
@@ -52,7 +43,7 @@ Public Class EnlacesTercerosTests
     Public Sub Lista_PvpsDelClienteEnSuTarifa()
         Using b As New Base027
             Tercero(b, "T941", ",TARIFAPVP", ",'PVP41'")
-            Dim f = Lista(b, "T941")
+            Dim f = ListaTerceros(b, "T941")
             Dim tarifa As String = ""
             b.Dialogos.Acciones("FTarifas") = Sub(d)
                                                   tarifa = DirectCast(Base027.Ctl(d, "TTarifa"), Control).Text
@@ -80,7 +71,7 @@ Public Class EnlacesTercerosTests
             For Each v In {"'T943','A1'", "'T943','A2'", "'T944','A1'"}
                 b.Sql("INSERT INTO TB_UD_TERCERO (UD_REC,COD_TERCERO,COD_CENTRO,TIPO_TERCERO,COD_ARTICULO) VALUES (2," & v.Split(","c)(0) & ",'*','*'," & v.Split(","c)(1) & ")")
             Next
-            Dim f = Lista(b, "T943")
+            Dim f = ListaTerceros(b, "T943")
             Dim info As String = ""
             b.Dialogos.Acciones("FGrDatos") = Sub(d)
                                                   info = DirectCast(Base027.Ctl(d, "LInfo"), ToolStripItem).Text
@@ -102,7 +93,7 @@ Public Class EnlacesTercerosTests
             b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('CodigoBloqueo','1234','*','*','*')")
             b.ST.Core.IniciarParametros = True
             Tercero(b, "T945", ",FECHA_BLOQUEO,MOTIVO_BLOQUEO", ",'2026-01-10','ADMIN-Impago'")
-            Dim f = Lista(b, "T945")
+            Dim f = ListaTerceros(b, "T945")
             f.TerceroActualToolStripMenuItem.ShowDropDown()
             Base027.Pausa(100)
             Assert.Equal("Desbloquear", f.ActualBloquearMenu.Text)
@@ -126,7 +117,7 @@ Public Class EnlacesTercerosTests
             Tercero(b, "T945")
             b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='T945'")
             b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO,COD_TIPO,COD_CENTRO,NOMBRE) VALUES ('T945','CLI','1','Centro T945')")
-            Dim f = Lista(b, "T945")
+            Dim f = ListaTerceros(b, "T945")
             f.GridView2.SelectRow(0)
             b.Dialogos.Acciones("FEmpresaSeleccionar") = Sub(d)
                                                              CerradorDialogos.Todos(d).OfType(Of ListView).First.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "EMP2").Selected = True

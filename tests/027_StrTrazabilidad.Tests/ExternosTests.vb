@@ -10,14 +10,6 @@ Public Class ExternosTests
 
     Private Shared ReadOnly Carpeta As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EDI")
 
-    Private Shared Sub Parametros(b As Base027, ParamArray pv()() As String)
-        For Each p In pv
-            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='" & p(0) & "'")
-            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('" & p(0) & "', '" & p(1) & "', '*', '*', '*')")
-        Next
-        b.ST.Core.IniciarParametros = True
-    End Sub
-
     ' A fixed-position record: each (1-based position, text) placed over spaces.
     Private Shared Function Registro(largo As Integer, ParamArray campos() As Object) As String
         Dim c = New String(" "c, largo).ToCharArray

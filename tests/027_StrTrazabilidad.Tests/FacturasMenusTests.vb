@@ -6,39 +6,11 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class FacturasMenusTests
 
-    ' Two closed notes of a customer (FacturacionTests' set-up), the first invoiced by the program,
-    ' and the list opened from FMain on that customer.
-    Private Shared Function Lista(b As Base027, cliente As String, ByRef albs As String(), ByRef fra As String) As Form
-        ' A list or invoice that an earlier test left open is not the one this test opens.
-        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is StrTrazabilidad.FFrasLista OrElse TypeOf x Is StrTrazabilidad.FFra).ToArray
-            f.Close()
-        Next
-        Dim m = b.Mostrar(New LorvaRa.FMain)
-        albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, cliente}), String())
-        fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
-        Assert.NotEqual("", fra)
-        Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
-        Dim l = Base027.Abierto("FFrasLista")
-        DirectCast(Base027.Ctl(l, "TTercero"), TextBox).Text = cliente
-        Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
-        Return l
-    End Function
-
-    Private Shared Function Vista(l As Form) As GridView
-        Return DirectCast(Base027.Ctl(l, "GridView1"), GridView)
-    End Function
-
-    Private Shared Function Todas(l As Form) As GridView
-        Dim g = Vista(l)
-        g.SelectAll()
-        Return g
-    End Function
-
     <Fact>
     Public Sub DefinitivaProvisionalYRecalcular_DesdeElMenu()
         Using b As New Base027
             Dim albs() As String = Nothing, fra = ""
-            Dim l = Lista(b, "CMEN", albs, fra)
+            Dim l = ListaFacturas(b, "CMEN", albs, fra)
             Dim estado = Function() b.Valor("SELECT ESTADO FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'")
             Todas(l)
             b.Dialogos.Respuesta = DialogResult.Yes
@@ -66,7 +38,7 @@ Public Class FacturasMenusTests
     Public Sub DuplicarYAgrupar_DejanUnaFacturaConLasLineasDeAmbas()
         Using b As New Base027
             Dim albs() As String = Nothing, fra = ""
-            Dim l = Lista(b, "CDUP", albs, fra)
+            Dim l = ListaFacturas(b, "CDUP", albs, fra)
             Vista(l).FocusedRowHandle = 0
             Base027.Clic(Base027.Ctl(l, "MenuActualDuplicar"))
             Assert.Equal(2, Vista(l).RowCount)
@@ -82,7 +54,7 @@ Public Class FacturasMenusTests
     Public Sub RegistrarCobro_DesdeLaLista_DejaLaFacturaSinPendiente()
         Using b As New Base027
             Dim albs() As String = Nothing, fra = ""
-            Dim l = Lista(b, "CCOB", albs, fra)
+            Dim l = ListaFacturas(b, "CCOB", albs, fra)
             Assert.NotEqual("0", b.Valor("SELECT IMPORTE_PENDIENTE FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             ' Two payments the same day (3 and the rest): the second takes the next payment code.
             b.Dialogos.Acciones("FFraCobro") = Sub(f)
@@ -102,7 +74,7 @@ Public Class FacturasMenusTests
     Public Sub VerLineasYBorrarSeleccion_LiberanLosAlbaranes()
         Using b As New Base027
             Dim albs() As String = Nothing, fra = ""
-            Dim l = Lista(b, "CBOR", albs, fra)
+            Dim l = ListaFacturas(b, "CBOR", albs, fra)
             Vista(l).FocusedRowHandle = 0
             Base027.Pausa()
             ' The item comes checked: one click hides the lines, the next shows those of the invoice.
@@ -126,7 +98,7 @@ Public Class FacturasMenusTests
     Public Sub FacturaImportaAlbaranYMuestraElPie()
         Using b As New Base027
             Dim albs() As String = Nothing, fra = ""
-            Dim l = Lista(b, "CIMP", albs, fra)
+            Dim l = ListaFacturas(b, "CIMP", albs, fra)
             Vista(l).FocusedRowHandle = 0
             Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
             Dim f = Base027.Abierto("FFra")

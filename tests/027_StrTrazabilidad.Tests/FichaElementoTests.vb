@@ -57,23 +57,19 @@ Public Class FichaElementoTests
         End Try
     End Sub
 
-    Private Shared Function Texto(f As Form, nombre As String) As Control
-        Return DirectCast(Base027.Ctl(f, nombre), Control)
-    End Function
-
     <Fact>
     Public Sub Editar_MuestraElElemento_LosSelectoresEligen_YAceptarGrabaLoCambiado()
         Using b As New Base027
             Datos(b)
             Dim vistos As New List(Of String)
             Editar(b, Sub(f)
-                          vistos.Add(String.Join("|", {"LId", "TCodArticulo", "TFamilia", "TUds", "TIdOrigen", "Label57"}.Select(Function(n) Texto(f, n).Text)))
+                          vistos.Add(String.Join("|", {"LId", "TCodArticulo", "TFamilia", "TUds", "TIdOrigen", "Label57"}.Select(Function(n) Ctrl(f, n).Text)))
                           vistos.Add(DirectCast(f.Controls.Find("StatusStrip1", True)(0), StatusStrip).Items("LTabla").Text)
                           ' Units typed; the article, family and customer picked with their "...".
-                          Texto(f, "TUds").Text = "5"
-                          Texto(f, "TCodArticulo").Text = ""
+                          Ctrl(f, "TUds").Text = "5"
+                          Ctrl(f, "TCodArticulo").Text = ""
                           b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                                  Texto(s, "TFiltro").Text = "H3E2"
+                                                                  Ctrl(s, "TFiltro").Text = "H3E2"
                                                                   Base027.Llamar(s, "Aceptar")
                                                                   s.DialogResult = DialogResult.OK
                                                               End Sub
@@ -93,7 +89,7 @@ Public Class FichaElementoTests
                                                                 Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
                                                             End Sub
                           Base027.Clic(Base027.Ctl(f, "BCliente"))
-                          vistos.Add(String.Join("|", {"TCodArticulo", "LArticulo", "TFamilia", "TCliente"}.Select(Function(n) Texto(f, n).Text)))
+                          vistos.Add(String.Join("|", {"TCodArticulo", "LArticulo", "TFamilia", "TCliente"}.Select(Function(n) Ctrl(f, n).Text)))
                           Base027.Clic(Base027.Ctl(f, "BAceptar"))
                           vistos.Add(f.DialogResult.ToString)
                       End Sub)
@@ -117,18 +113,18 @@ Public Class FichaElementoTests
                           vistos.Add(b.Dialogos.Vistos.Skip(antes).FirstOrDefault(Function(v) v.Contains("ORIGEN")) IsNot Nothing AndAlso b.Dialogos.Vistos.Skip(antes).First(Function(v) v.Contains("ORIGEN")).Contains("Transformación T-33"))
                           ' Id origen ">": the card of the element of origin.
                           b.Dialogos.Acciones("FElemento") = Sub(o)
-                                                                 vistos.Add(Texto(o, "LId").Text & "|" & Texto(o, "TUds").Text)
+                                                                 vistos.Add(Ctrl(o, "LId").Text & "|" & Ctrl(o, "TUds").Text)
                                                                  o.Close()
                                                              End Sub
                           Base027.Clic(Base027.Ctl(f, "BIdOrigen"))
                           ' Id partida ">" and Línea ">": the slaughter lot and its line.
                           b.Dialogos.Acciones("FMatVPartida") = Sub(p)
-                                                                    vistos.Add(Base027.Ctl(p, "z_Id").ToString & "|" & Texto(p, "TGuia").Text)
+                                                                    vistos.Add(Base027.Ctl(p, "z_Id").ToString & "|" & Ctrl(p, "TGuia").Text)
                                                                     p.Close()
                                                                 End Sub
                           Base027.Clic(Base027.Ctl(f, "BIdPartida"))
                           b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(p)
-                                                                         vistos.Add(Texto(p, "LPartida").Text & "|" & Texto(p, "LLinea").Text & "|" & Texto(p, "TCrotal").Text)
+                                                                         vistos.Add(Ctrl(p, "LPartida").Text & "|" & Ctrl(p, "LLinea").Text & "|" & Ctrl(p, "TCrotal").Text)
                                                                          p.Close()
                                                                      End Sub
                           Base027.Clic(Base027.Ctl(f, "BRomaneo"))
@@ -138,7 +134,7 @@ Public Class FichaElementoTests
                           vistos.Add(SW.Sistema.PegarTexto())
                           ' The Id's button: the element's Id screen.
                           b.Dialogos.Acciones("FrmEditarID") = Sub(i)
-                                                                   vistos.Add(Texto(i, "TId").Text)
+                                                                   vistos.Add(Ctrl(i, "TId").Text)
                                                                    i.Close()
                                                                End Sub
                           Base027.Clic(Base027.Ctl(f, "BId"))

@@ -11,10 +11,6 @@ Public Class MaestrosTests
         Base027.Pausa(50)
     End Sub
 
-    Private Shared Sub Escribir(f As Object, campo As String, texto As String)
-        DirectCast(Base027.Ctl(f, campo), Control).Text = texto
-    End Sub
-
     ' D: the list's Nuevo makes an active customer, Enter in its filter finds it, Nuevo on the
     ' centres tab gives it a delivery centre (an unknown type is refused first), and a double click
     ' on the centre opens it again with what was saved.

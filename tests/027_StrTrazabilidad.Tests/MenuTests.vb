@@ -8,12 +8,6 @@ Public Class MenuTests
 
     ' The sign-in window answered as a user does.
 
-    ' An input box (VB's InputBox or SW's XF_Inputbox) answered with a text.
-    Private Shared Sub Responder(w As Form, texto As String)
-        CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
-        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
-    End Sub
-
     Private Shared Function Pie(f As Form, panel As String) As String
         Return DirectCast(Base027.Ctl(f, panel), StatusBarPanel).Text
     End Function

@@ -22,12 +22,6 @@ Public Class PantallasMenuTests
                End Sub
     End Function
 
-    ' An input box (SW's XF_Inputbox) answered with a text.
-    Private Shared Sub Responder(w As Form, texto As String)
-        CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
-        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
-    End Sub
-
     Private Shared Function FilasDe(f As Form) As Integer
         Return CerradorDialogos.Todos(f).OfType(Of DataGridView).First.Rows.Count
     End Function
@@ -300,7 +294,7 @@ Public Class PantallasMenuTests
 
             Dim cajas = 0
             b.Dialogos.Acciones("FrmDiagrama") = Sub(w)
-                                                     For Each texto In {"Recepción", "Despiece"}
+                                                     For Each texto As String In {"Recepción", "Despiece"}
                                                          b.Dialogos.Acciones("Form") = Sub(i) Responder(i, texto)
                                                          Pulsar2(w, "Nueva caja")
                                                      Next

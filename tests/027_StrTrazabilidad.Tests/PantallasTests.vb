@@ -5,10 +5,6 @@ Imports Xunit
 ''' </summary>
 Public Class PantallasTests
 
-    Private Shared Sub Escribir(f As Object, campo As String, texto As String)
-        DirectCast(Base027.Ctl(f, campo), Control).Text = texto
-    End Sub
-
     ' A new contact needs its code (refused without it), is saved in TB_TERC_CONTACTOS, and opened
     ' again by its codes as the list opens it, its name is loaded and an edit updates that row.
     <Fact>

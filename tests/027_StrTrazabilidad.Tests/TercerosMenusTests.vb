@@ -10,15 +10,6 @@ Public Class TercerosMenusTests
         Base027.Pausa(50)
     End Sub
 
-    Private Shared Function Lista(b As Base027, cod As String) As StrTrazabilidad.FTercerosLista
-        Dim f = b.Mostrar(New StrTrazabilidad.FTercerosLista)
-        f.CoBloqueo.SelectedIndex = 2
-        f.TFiltro.Text = cod
-        Base027.Llamar(f, "RellenaLV")
-        Assert.Equal(1, f.GridView2.RowCount)
-        Return f
-    End Function
-
     ' The flyout's name opens the card of the third party in focus, its credit the credit rows,
     ' VENTAS drops the sales menu, and Varios › Información cuentas contables shows the accounts
     ' of its customer type.
@@ -29,7 +20,7 @@ Public Class TercerosMenusTests
             b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,Tipo,CUENTA_CLIENTE,CUENTA_VENTAS) VALUES ('C93','Clientes','C','430001','700001')")
             b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='T930'")
             b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION,COD_TIPO_DEFECTO) VALUES ('T930','Carnes Sur','A','C93')")
-            Dim f = Lista(b, "T930")
+            Dim f = ListaTerceros(b, "T930")
             Base027.Clic(f.TSL_Ventas)
             Assert.True(f.VentasMenuItem.DropDown.Visible)
             f.VentasMenuItem.DropDown.Close()
@@ -59,7 +50,7 @@ Public Class TercerosMenusTests
             b.ST.Core.IniciarParametros = True
             b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='T931'")
             b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION) VALUES ('T931','Impagos SL','A')")
-            Dim f = Lista(b, "T931")
+            Dim f = ListaTerceros(b, "T931")
             Evento(f.TSBBloquear, "OnMouseEnter", EventArgs.Empty)
             Assert.Equal("Bloquear", f.TSBBloquear.Text)
             b.Dialogos.Acciones("XF_Inputbox") = Sub(d)

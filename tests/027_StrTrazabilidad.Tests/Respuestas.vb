@@ -1,0 +1,150 @@
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' What the tests of 027 share besides Base027: the user's answers to the program's dialogs (set
+''' in Dialogos.Acciones before the click that opens them) and the reading of its screens.
+''' </summary>
+Public Module Respuestas
+
+    ' A text prompt (VB's InputBox or SW's XF_Inputbox) answered (its default kept when texto is
+    ' Nothing) and accepted.
+    Public Sub Responder(w As Form, texto As String)
+        If texto IsNot Nothing Then CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = texto
+        If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
+    End Sub
+
+    ' The next input box (XF_Inputbox) answered with a text.
+    Public Sub Responder(b As Base027, texto As String)
+        b.Dialogos.Acciones("XF_Inputbox") = Sub(x)
+                                                 DirectCast(Base027.Ctl(x, "TRespuesta"), TextBox).Text = texto
+                                                 Base027.Clic(Base027.Ctl(x, "BAceptar"))
+                                             End Sub
+    End Sub
+
+    ' A selection grid (FGridLista: third-party, type, master and label pickers) answered with the
+    ' row holding a code in any column.
+    Public Sub ElegirEnLista(b As Base027, codigo As String)
+        b.Dialogos.Acciones("FGridLista") = Sub(f)
+                                                Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                Dim fila = Enumerable.Range(0, v.RowCount).FirstOrDefault(Function(i) v.GetDataRow(i).ItemArray.Any(Function(c) c.ToString = codigo))
+                                                v.ClearSelection()
+                                                v.FocusedRowHandle = fila
+                                                v.SelectRow(fila)
+                                                Base027.Llamar(f, "PulsarAceptar")
+                                            End Sub
+    End Sub
+
+    ' The selection grid of a master (FGridLista) answered with the row whose first column is the code.
+    Public Sub ElegirCodigo(b As Base027, codigo As String)
+        b.Dialogos.Acciones("FGridLista") = Sub(f)
+                                                Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = codigo)
+                                                v.ClearSelection()
+                                                v.FocusedRowHandle = fila
+                                                v.SelectRow(fila)
+                                                Base027.Llamar(f, "PulsarAceptar")
+                                            End Sub
+    End Sub
+
+    ' A pick list (SW's FSeleccion) answered with the row the filter typed in its search box leaves.
+    Public Sub Elegir(b As Base027, filtro As String)
+        b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = filtro
+                                                Base027.Llamar(s, "Aceptar")
+                                                s.DialogResult = DialogResult.OK
+                                            End Sub
+    End Sub
+
+    ' A list window (FGrDatos) answered with the row of a code.
+    Public Sub ElegirEnDatos(b As Base027, codigo As String)
+        b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                              Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
+                                              lv.Items.Cast(Of ListViewItem).First(Function(x) x.Text = codigo).Selected = True
+                                              Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
+                                          End Sub
+    End Sub
+
+    ' The calendar (FrmPreguntarFecha) answered with a date.
+    Public Sub Fecha(b As Base027, dia As Date)
+        b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(f)
+                                                       DirectCast(Base027.Ctl(f, "TFecha"), Control).Text = Format(dia, "d")
+                                                       f.DialogResult = DialogResult.OK
+                                                   End Sub
+    End Sub
+
+    ' The text of a control or item of a form by its name.
+    Public Function Texto(f As Object, nombre As String) As String
+        Return CStr(Base027.Ctl(f, nombre).Text)
+    End Function
+
+    ' A control of a form by its name.
+    Public Function Ctrl(f As Form, nombre As String) As Control
+        Return DirectCast(Base027.Ctl(f, nombre), Control)
+    End Function
+
+    Public Sub Escribir(f As Object, campo As String, texto As String)
+        DirectCast(Base027.Ctl(f, campo), Control).Text = texto
+    End Sub
+
+    ' Leaving a box, as Tab does (its Leave event).
+    Public Sub Salir(c As Control)
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' The grid of a list (its GridView1), and that grid with all its rows selected.
+    Public Function Vista(l As Form) As GridView
+        Return DirectCast(Base027.Ctl(l, "GridView1"), GridView)
+    End Function
+
+    Public Function Todas(l As Form) As GridView
+        Dim g = Vista(l)
+        g.SelectAll()
+        Return g
+    End Function
+
+    ' Until the default printer has completed the given number of jobs (30 s at the most).
+    Public Sub Esperar(trabajos As Integer)
+        Dim fin = Now.AddSeconds(30)
+        Do While Base027.Trabajos() < trabajos AndAlso Now < fin
+            Base027.Pausa(500)
+        Loop
+    End Sub
+
+    ' TB_CONFIG values for every user and workstation (Nothing deletes them), read again.
+    Public Sub Parametros(b As Base027, ParamArray pv()() As String)
+        For Each p In pv
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='" & p(0) & "'")
+            If p(1) IsNot Nothing Then b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('" & p(0) & "', '" & p(1) & "', '*', '*', '*')")
+        Next
+        b.ST.Core.IniciarParametros = True
+    End Sub
+
+    ' The third-party list (FTercerosLista) filtered to one code, showing its one row.
+    Friend Function ListaTerceros(b As Base027, cod As String) As StrTrazabilidad.FTercerosLista
+        Dim f = b.Mostrar(New StrTrazabilidad.FTercerosLista)
+        f.CoBloqueo.SelectedIndex = 2
+        f.TFiltro.Text = cod
+        Base027.Llamar(f, "RellenaLV")
+        Assert.Equal(1, f.GridView2.RowCount)
+        Return f
+    End Function
+
+    ' Two closed notes of a customer (FacturacionTests' set-up), the first invoiced by the program,
+    ' and the invoice list opened from FMain on that customer.
+    Public Function ListaFacturas(b As Base027, cliente As String, ByRef albs As String(), ByRef fra As String) As Form
+        ' A list or invoice that an earlier test left open is not the one this test opens.
+        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is StrTrazabilidad.FFrasLista OrElse TypeOf x Is StrTrazabilidad.FFra).ToArray
+            f.Close()
+        Next
+        Dim m = b.Mostrar(New LorvaRa.FMain)
+        albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, cliente}), String())
+        fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
+        Assert.NotEqual("", fra)
+        Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
+        Dim l = Base027.Abierto("FFrasLista")
+        DirectCast(Base027.Ctl(l, "TTercero"), TextBox).Text = cliente
+        Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+        Return l
+    End Function
+
+End Module
