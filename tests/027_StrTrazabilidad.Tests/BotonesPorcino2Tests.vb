@@ -59,6 +59,8 @@ Public Class BotonesPorcino2Tests
                             String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Finally
                 b.Sql("DELETE FROM Mat_Tipos WHERE Tipo='PH34'")
+                ' The slaughter types' master keeps its rows in memory: later lists must not see PH34.
+                StrTrazabilidad.ModGlobal._Sesion.Matanza.Tipos.BorrarCaches()
             End Try
         End Using
     End Sub
