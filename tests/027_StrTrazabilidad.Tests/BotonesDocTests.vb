@@ -40,6 +40,7 @@ Public Class BotonesDocTests
             Base027.Clic(Base027.Ctl(f, "BCentro"))
             Base027.Pausa()
             Assert.Equal("02", Texto(f, "TCentro"))
+            Assert.Equal("Sur", Texto(f, "LCentroNombre"))
             Fecha(b, New Date(2026, 12, 3))
             Base027.Clic(Base027.Ctl(f, "BFecha"))
             Base027.Pausa()
@@ -63,6 +64,33 @@ Public Class BotonesDocTests
             Assert.Equal("4.7", precios("UltimosPreciosClienteCentroMenuItem"))
             Assert.Equal("4.5 4.7", precios("UltimosPreciosClienteMenuItem"))
             Assert.Equal("4.5 4.7 5.1", precios("UltimosPreciosArticuloMenuItem"))
+            f.Close()
+        End Using
+    End Sub
+
+    ' A new supplier offer: a supplier and centre typed (Tab leaves each box) show their names,
+    ' the centre among that supplier's (another supplier has a centre of the same code); saved,
+    ' the offer keeps both names.
+    <Fact>
+    Public Sub Oferta_TerceroYCentroTecleados()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H36P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H36P','Proveedores H36','P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'H36%'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('H36B','Granja H36B','H36P','A'), ('H36A','Carnes H36A','H36P','A')")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'H36%'")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H36P','H36B','01','Este'), ('H36P','H36A','01','Norte')")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Llamar(m, "NuevaOfertaDeProveedorToolStripMenuItem_Click", m, EventArgs.Empty)
+            Dim f = Base027.Abierto("FDoc")
+            Base027.Clic(Base027.Ctl(f, "ActualizarDatosMenuItem"))
+            Escribir(f, "TTercero", "H36A") : Salir(Ctrl(f, "TTercero"))
+            Assert.Equal("Carnes H36A", Texto(f, "LTerceroNombre"))
+            Escribir(f, "TCentro", "01") : Salir(Ctrl(f, "TCentro"))
+            Assert.Equal("Carnes H36A Norte", Texto(f, "LTerceroNombre") & " " & Texto(f, "LCentroNombre"))
+            Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
+            Dim id = Texto(f, "LId")
+            Assert.Equal("Carnes H36A Norte", b.Valor("SELECT NombreTercero FROM DocOfeCCab WHERE Id=" & id) & " " & b.Valor("SELECT NombreCentro FROM DocOfeCCab WHERE Id=" & id))
             f.Close()
         End Using
     End Sub

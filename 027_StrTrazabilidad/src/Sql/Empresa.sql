@@ -6086,6 +6086,12 @@ CREATE VIEW V_Clientes AS
 SELECT T.* FROM TB_TERCEROS T
 WHERE T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'C');
 
+-- The suppliers' centres as 028's centre lookup reads them (Centros.DimeCentro, a centre typed in
+-- a purchase document): centres of a supplier type; the columns TB_CENTROS lacks are empty.
+CREATE VIEW TB_CENTROS_PRO AS
+SELECT C.*, NULL AS SERIE_IVA, NULL AS P_DTO_PROMO, NULL AS P_DTO_ESPECIAL FROM TB_CENTROS C
+WHERE C.COD_TIPO IN (SELECT COD_TIPO_TERCERO FROM TB_TIPOS_TERCERO WHERE TIPO = 'P');
+
 -- The owner of each deposit document (the deposit's exit lists its elements by owner): the
 -- owner it was handed to (CodPropietario) once there is one, else the document's party.
 CREATE VIEW TB_DEPO_CAB_PROP AS

@@ -199,6 +199,7 @@ Partial Public Class FDoc
 
     Private Sub BCentro_Click(sender As Object, e As EventArgs) Handles BCentro.Click
         _ST.Core.Empresa.Centros.WinPantallaSeleccionarCentro(TCentro, TTercero.Text, "", If(_EsCompra, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Proveedor, CalriRia.__Core.__Empresa.__Terceros.tiposBasicos.Cliente))
+        TTercero_Leave(sender, e)
     End Sub
 
     Private Sub BFecha_Click(sender As Object, e As EventArgs) Handles BFecha.Click
@@ -239,8 +240,13 @@ Partial Public Class FDoc
             .Centros.z_DT_ClientesCentros = Nothing
             .Centros.z_DT_ProveedoresCentros = Nothing
         End With
-        Dim Nombre As String = "", NombreCentro As String = ""
-        If _ST.Core.Empresa.Terceros.DimeTerceroCentro(_EsCompra, TTercero.Text, TCentro.Text, NombreTercero:=Nombre, NombreCentro:=NombreCentro,
+        TTercero_Leave(sender, e)
+    End Sub
+
+    ''' <summary>A third party or centre typed shows its names on leaving its box (the centre looked up among the third party's).</summary>
+    Private Sub TTercero_Leave(sender As Object, e As EventArgs) Handles TTercero.Leave, TCentro.Leave
+        Dim Nombre As String = "", NombreCentro As String = "", Cod As String = TTercero.Text
+        If _ST.Core.Empresa.Terceros.DimeTerceroCentro(_EsCompra, TTercero.Text, TCentro.Text, CodTercero:=Cod, NombreTercero:=Nombre, NombreCentro:=NombreCentro,
                                                       PermitirInactivos:=PermitirInactivosMenuItem.Checked) = 0 Then Nombre = "" : NombreCentro = ""
         LTerceroNombre.Text = Nombre
         LCentroNombre.Text = NombreCentro
