@@ -79,7 +79,10 @@ Public Class BotonesDocTests
             b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'H36%'")
             b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('H36B','Granja H36B','H36P','A'), ('H36A','Carnes H36A','H36P','A')")
             b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'H36%'")
-            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H36P','H36B','01','Este'), ('H36P','H36A','01','Norte')")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H36P','H36B','01','Este'), ('H36P','H36A','01','Norte'), ('H36V','H36C','01','Oeste')")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H36V'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H36V','Clientes H36','C')")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('H36C','Cliente H36C','H36V','A')")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Llamar(m, "NuevaOfertaDeProveedorToolStripMenuItem_Click", m, EventArgs.Empty)
             Dim f = Base027.Abierto("FDoc")
@@ -91,6 +94,12 @@ Public Class BotonesDocTests
             Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
             Dim id = Texto(f, "LId")
             Assert.Equal("Carnes H36A Norte", b.Valor("SELECT NombreTercero FROM DocOfeCCab WHERE Id=" & id) & " " & b.Valor("SELECT NombreCentro FROM DocOfeCCab WHERE Id=" & id))
+            f.Close()
+            ' A customer offer likewise (the customers' centres).
+            Base027.Llamar(m, "OfeCNuevaMenuItem_Click", m, EventArgs.Empty)
+            f = Base027.Abierto("FDoc")
+            Escribir(f, "TTercero", "H36C") : Escribir(f, "TCentro", "01") : Salir(Ctrl(f, "TCentro"))
+            Assert.Equal("Cliente H36C Oeste", Texto(f, "LTerceroNombre") & " " & Texto(f, "LCentroNombre"))
             f.Close()
         End Using
     End Sub

@@ -3315,17 +3315,6 @@ CREATE TABLE TB_CENTROS (
     FECHAcREA datetime
 );
 
-CREATE TABLE TB_CENTROS_CLI (
-    COD_TERCERO varchar(20),
-    EDI_EanComprador varchar(50),
-    EAN varchar(20),
-    EDI_EanReceptorMercancia varchar(50),
-    COD_CENTRO varchar(20),
-    COD_TIPO varchar(20),
-    DIVISA varchar(5),
-    TARIFA varchar(50)
-);
-
 CREATE TABLE TB_CENTROS_COSTE (
     Centro_Coste varchar(15) NOT NULL,
     Nombre varchar(100),
@@ -6091,6 +6080,11 @@ WHERE T.COD_TERCERO IN (SELECT COD_TERCERO FROM V_TERCEROS_TIPO WHERE TIPO = 'C'
 CREATE VIEW TB_CENTROS_PRO AS
 SELECT C.*, NULL AS SERIE_IVA, NULL AS P_DTO_PROMO, NULL AS P_DTO_ESPECIAL FROM TB_CENTROS C
 WHERE C.COD_TIPO IN (SELECT COD_TIPO_TERCERO FROM TB_TIPOS_TERCERO WHERE TIPO = 'P');
+
+-- and the customers' centres likewise (also the EDI orders' centre by its EAN, Doc.EdiDatosCentro).
+CREATE VIEW TB_CENTROS_CLI AS
+SELECT C.*, NULL AS SERIE_IVA, NULL AS P_DTO_PROMO, NULL AS P_DTO_ESPECIAL FROM TB_CENTROS C
+WHERE C.COD_TIPO IN (SELECT COD_TIPO_TERCERO FROM TB_TIPOS_TERCERO WHERE TIPO = 'C');
 
 -- The owner of each deposit document (the deposit's exit lists its elements by owner): the
 -- owner it was handed to (CodPropietario) once there is one, else the document's party.
