@@ -7,8 +7,9 @@ Imports System.IO
 Public Class RecepcionPesajeTests
 
     ' Supplier H35P; the articles received H35A1, H35A2 (CH_RECEPCION) and H35V, sold only; a label
-    ' and a location. The weighing lists the received ones, and its element and note line carry the
-    ' article, the scale's weight, the supplier, the location and the state chosen in the wizard.
+    ' and a location. The weighing lists the received ones and starts on the location chosen in the wizard;
+    ' its element and note line carry the article, the scale's weight, the supplier, that location and the
+    ' state chosen in the wizard.
     <Fact>
     Public Sub SinPedidoPrevio_ListaLosArticulosDeRecepcion_YLaPesadaPasaAlAlbaranConSuProveedor()
         Using b As New Base027
@@ -35,7 +36,7 @@ Public Class RecepcionPesajeTests
                 b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PA', 'EMP1', '01', '9999', 350, 0, 1)")
                 Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
                 b.Sql("DELETE FROM " & tabla & " WHERE COD_TERCERO='H35P'")
-                Dim articulos As String = ""
+                Dim articulos As String = "", destino As String = ""
                 b.Dialogos.Respuesta = DialogResult.Yes
                 b.Dialogos.Acciones("FRecepcionar") = Sub(f)
                                                           Base027.Llamar(f, "FRecepcionar_Activated", f, EventArgs.Empty)
@@ -45,6 +46,7 @@ Public Class RecepcionPesajeTests
                                                           Base027.Clic(Base027.Ctl(f, "BSiguiente"))
                                                           DirectCast(Base027.Ctl(f, "TReferencia"), Control).Text = "ALB-H35"
                                                           DirectCast(Base027.Ctl(f, "RaCongelado"), RadioButton).Checked = True
+                                                          DirectCast(Base027.Ctl(f, "CoUbica"), ComboBox).SelectedValue = "H35U"
                                                           Base027.Clic(Base027.Ctl(f, "BSiguiente"))
                                                       End Sub
                 ' The scale's record type, asked while the weighing starts: Pieza. The weighing is done once
@@ -63,7 +65,7 @@ Public Class RecepcionPesajeTests
                     Dim lv = DirectCast(Base027.Ctl(p, "LVArticulos"), ListView)
                     articulos = String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).Where(Function(t) t.StartsWith("H35")))
                     Base027.Ctl(p, "StrEtiquetado1").CodigoEtiqueta = "H35E"
-                    DirectCast(Base027.Ctl(p, "CoDetalleDestino"), ComboBox).SelectedValue = "H35U"
+                    destino = SW.Form.Control.Combo.CodigoSeleccionado(Base027.Ctl(p, "CoDetalleDestino"))
                     lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "H35A1").Selected = True
                     Base027.Pausa(50)
                     Base027.Clic(Base027.Ctl(Base027.Ctl(p, "Visor1"), "BPeso"))
@@ -76,6 +78,7 @@ Public Class RecepcionPesajeTests
                 b.Dialogos.Respuesta = DialogResult.OK
                 Dim cod = b.Valor("SELECT COD_PEDIDO FROM " & tabla & " WHERE COD_TERCERO='H35P'")
                 Assert.True(articulos = "H35A1,H35A2", articulos & " / " & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal("H35U", destino)
                 Dim elem = b.Valor("SELECT COD_ARTICULO || '|' || PESO_BRUTO || '|' || PROVEEDOR || '|' || COD_UBICACION || '|' || Estado FROM ELEM_RECEPCION WHERE CodPedidoCompra='" & cod & "'")
                 Assert.True(elem = "H35A1|9.75|H35P|H35U|C", elem & " / " & String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Equal("H35A1:9.75", b.Valor("SELECT COD_ARTICULO || ':' || KG_REAL FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'"))

@@ -27,6 +27,8 @@ Namespace StrTrazabilidad
                     CoDestino.Items.AddRange({"Almacen", "Transformacion", "Expedicion"})
                     CoDestino.SelectedIndex = TiposDestinoPesaje.Ubicacion
                 End If
+                ' A reception starts on the location its wizard chose (Recepcionar's _UbicacionMP).
+                If _UbicacionMP <> "" Then SW.Form.Control.Combo.Situar(CoDetalleDestino, _UbicacionMP)
                 ' The states to choose for an article that has none (EstadoActual takes the initial).
                 If CoEstado.Items.Count = 0 Then CoEstado.Items.AddRange({"Fresco", "Congelado"})
                 ' A reception starts on the state its wizard chose (F/C, Recepcionar's _Estado).

@@ -174,6 +174,11 @@ Friend Class FRecepcionar
                 End If
             End If
 
+            ' The locations the goods go to, the UbicacionMP setting chosen: the weighing starts on the one chosen here.
+            ' The master makes it a drop-down list; it goes back to the designer's open list.
+            _ST.Core.Empresa.Ubicaciones.WinRellenaCombo(CoUbica, True, , , , , _ST.Core.ParametroConfiguracion("UbicacionMP"))
+            CoUbica.DropDownStyle = ComboBoxStyle.Simple
+
             TTipoProv.Text = _ST.Empresa.TipoProveedorDefecto()
             LOrigenTipoTercero.Text = TTipoProv.Text
 
@@ -413,7 +418,7 @@ Friend Class FRecepcionar
                             fPesaje = New FOpPesaje(FOpPesaje.TiposOperacion.Recepcion)
                             ' nuevoPedido tells the weighing screen that the order was created in
                             ' this wizard.
-                            fPesaje.Recepcionar(cod, CoUbica.Text, nuevoPedido, CoPartida.Text, _paisOri, _paisCri, _paisMat, _nrsMat, _paisDes, _nrsDes, _fechaProd, _fechaCad, _loteProd, cd)
+                            fPesaje.Recepcionar(cod, SW.Form.Control.Combo.CodigoSeleccionado(CoUbica), nuevoPedido, CoPartida.Text, _paisOri, _paisCri, _paisMat, _nrsMat, _paisDes, _nrsDes, _fechaProd, _fechaCad, _loteProd, cd)
 
                             Me.Close()
                         Else
@@ -423,10 +428,12 @@ Friend Class FRecepcionar
                 End If
             End If
 
-            ' Moving to the data tab puts the cursor in the date.
+            ' Moving to the data tab puts the cursor in the date. Mono gives the open list of CoUbica, moved
+            ' with its page, one line's height: it gets back its group's, as in the designer.
             Select Case TabC.SelectedIndex
                 Case 1
                     TFecha.Focus()
+                    CoUbica.Height = GroupBox2.Height - CoUbica.Top - 7
             End Select
 
         Catch ex As Exception
