@@ -428,12 +428,10 @@ Friend Class FRecepcionar
                 End If
             End If
 
-            ' Moving to the data tab puts the cursor in the date. Mono gives the open list of CoUbica, moved
-            ' with its page, one line's height: it gets back its group's, as in the designer.
+            ' Moving to the data tab puts the cursor in the date.
             Select Case TabC.SelectedIndex
                 Case 1
                     TFecha.Focus()
-                    CoUbica.Height = GroupBox2.Height - CoUbica.Top - 7
             End Select
 
         Catch ex As Exception
