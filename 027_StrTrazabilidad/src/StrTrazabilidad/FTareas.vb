@@ -251,20 +251,9 @@ Friend Class FTareas
         _ST.Seguridad.Usuario.Seleccionar(TUsuPara)
     End Sub
 
-    Private Sub BFechaDesde_Click(sender As System.Object, e As System.EventArgs) Handles BFechaDesde.Click
-        Call SW.Util.MostrarCalendario(Me.TFechaDesde, "")
-    End Sub
-
-    Private Sub BFechaHasta_Click(sender As System.Object, e As System.EventArgs) Handles BFechaHasta.Click
-        Call SW.Util.MostrarCalendario(Me.TFechaHasta, "")
-    End Sub
-
-    Private Sub BFechaFinDesde_Click(sender As System.Object, e As System.EventArgs) Handles BFechaFinDesde.Click
-        Call SW.Util.MostrarCalendario(Me.TFechaFinDesde, "")
-    End Sub
-
-    Private Sub BFechaFinHasta_Click(sender As System.Object, e As System.EventArgs) Handles BFechaFinHasta.Click
-        Call SW.Util.MostrarCalendario(Me.TFechaFinHasta, "")
+    ' The date filters' calendars, each into the box beside it (BFechaDesde → TFechaDesde, …).
+    Private Sub BFecha_Click(sender As System.Object, e As System.EventArgs) Handles BFechaDesde.Click, BFechaHasta.Click, BFechaFinDesde.Click, BFechaFinHasta.Click
+        Call SW.Util.MostrarCalendario(Controls.Find("T" & CType(sender, Control).Name.Substring(1), True)(0), "")
     End Sub
 
     Private Sub CoBorradas_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles CoBorrado.SelectedIndexChanged
