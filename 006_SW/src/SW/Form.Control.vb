@@ -249,11 +249,10 @@ Namespace SW.Form
         ''' Windows Forms combos, tool-strip combos and editors with Properties.Items.
         ''' </summary>
         Public Class Combo
-            ''' <summary>The code kept as value by a combo bound to a table (ValueMember), "" with none chosen; Nothing for any other combo.</summary>
-            Private Shared Function Valor(combo As Object) As String
+            ''' <summary>The combo when it is bound to a table keeping the code as value (ValueMember), as a master fills it; Nothing for any other.</summary>
+            Private Shared Function Enlazado(combo As Object) As WF.ComboBox
                 Dim w = TryCast(combo, WF.ComboBox)
-                If w Is Nothing OrElse Not TypeOf w.DataSource Is DataTable OrElse w.ValueMember = "" Then Return Nothing
-                Return Convert.ToString(w.SelectedValue)
+                Return If(w IsNot Nothing AndAlso TypeOf w.DataSource Is DataTable AndAlso w.ValueMember <> "", w, Nothing)
             End Function
 
             Private Shared Function Elementos(combo As Object) As IList
@@ -265,8 +264,8 @@ Namespace SW.Form
             ''' <summary>The code of the chosen item (the value of a combo bound to a list with its code as value, as a master fills it; else its text up to the first space, without the colon of a listing's "Code: Name"), or porDefecto when none.</summary>
             Public Shared Function CodigoSeleccionado(combo As Object, Optional porDefecto As String = "") As String
                 If combo Is Nothing Then Return porDefecto
-                Dim v = Valor(combo)
-                If v IsNot Nothing Then Return If(v = "", porDefecto, v)
+                Dim w = Enlazado(combo)
+                If w IsNot Nothing Then Return If(Convert.ToString(w.SelectedValue) = "", porDefecto, Convert.ToString(w.SelectedValue))
                 Dim t As String = Convert.ToString(combo.Text)
                 If String.IsNullOrWhiteSpace(t) Then Return porDefecto
                 Return SL.Datos.VCad(t.Trim, " ").TrimEnd(":"c)
@@ -280,7 +279,7 @@ Namespace SW.Form
                 If combo Is Nothing Then Return False
                 Dim c = If(codigo, "").Trim
                 Dim l = Elementos(combo)
-                Dim w = If(Valor(combo) Is Nothing, Nothing, CType(combo, WF.ComboBox))
+                Dim w = Enlazado(combo)
                 For i As Integer = 0 To l.Count - 1
                     Dim t = If(w Is Nothing, Convert.ToString(l(i)), w.GetItemText(l(i))).Trim
                     If w IsNot Nothing AndAlso String.Equals(Convert.ToString(CType(l(i), DataRowView)(w.ValueMember)), c, StringComparison.OrdinalIgnoreCase) Then t = c
