@@ -156,6 +156,14 @@ Partial Friend Class FAlbCLista
         Doc.AlbC.Informes.ComprasDeUnArticulo(TCodArt.Text, DimeFiltro("C", "L", False, False), 0, TSM_UsarBackup.Checked)
     End Sub
 
+    ' The filter's purchases summed by article, in the article's sales unit, or by article and supplier.
+    Private Sub ComprasPorArticulosMenuItem_Click(sender As Object, e As EventArgs) Handles ComprasPorArticulosMenuItem.Click, ComprasPorArticulosuDMenuItem.Click, ComprasPorArticulosYProveedoresMenuItem.Click
+        Dim agrupar = Doc.AlbC.Informes.Agrupacion.Articulos
+        If sender Is ComprasPorArticulosuDMenuItem Then agrupar = Doc.AlbC.Informes.Agrupacion.ArticulosUdVenta
+        If sender Is ComprasPorArticulosYProveedoresMenuItem Then agrupar = Doc.AlbC.Informes.Agrupacion.ArticulosProveedores
+        Doc.AlbC.Informes.ComprasPorArticulos(DimeFiltro("C", "L", False, False), agrupar, TSM_UsarBackup.Checked)
+    End Sub
+
     Private Sub InformesACStrInformesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InformesACStrInformesToolStripMenuItem.Click
         _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme("AC", DimeFiltro("C", "L", False, False))
     End Sub

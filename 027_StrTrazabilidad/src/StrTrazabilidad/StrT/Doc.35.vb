@@ -187,6 +187,52 @@ Partial Public Class Doc
                 End Try
             End Function
 
+            Public Enum Agrupacion
+                Articulos
+                ArticulosUdVenta
+                ArticulosProveedores
+            End Enum
+
+            ''' <summary>
+            ''' The purchases on the list's filter summed by article (or by article and supplier):
+            ''' units, kg, amount and average prices. ArticulosUdVenta adds the quantity in the
+            ''' article's sales unit: units named by UD_FACT when its TIPO_PRECIO is 1, else kg (as
+            ''' the stock movements name its price unit), and the price by that unit.
+            ''' </summary>
+            Public Shared Function ComprasPorArticulos(Optional Filtro_CL As String = "", Optional Agrupar As Agrupacion = Agrupacion.Articulos,
+                                                       Optional EsBackup As Boolean = False) As Boolean
+                Try
+                    Dim VC As String = "BASE_EUR"
+                    Dim Grupo As String = "L.COD_ARTICULO,A.NOMBRE"
+                    Dim Sql As String = "SELECT L.COD_ARTICULO As Código,A.NOMBRE As Nombre"
+                    If Agrupar = Agrupacion.ArticulosProveedores Then
+                        Grupo &= ",C.COD_TERCERO,T.NOMBRE"
+                        Sql &= ",C.COD_TERCERO As CodTercero,T.NOMBRE As Tercero"
+                    End If
+                    Sql &= ",SUM(L.UD_REAL) As Unidades,SUM(L.KG_REAL) As Kg,SUM(L." & VC & ") As Importe"
+                    Sql &= ",SUM(L." & VC & ")/NULLIF(SUM(L.UD_REAL),0) As PrecioUd,SUM(L." & VC & ")/NULLIF(SUM(L.KG_REAL),0) As PrecioKg"
+                    If Agrupar = Agrupacion.ArticulosUdVenta Then
+                        Grupo &= ",A.TIPO_PRECIO,A.UD_FACT"
+                        Dim Cantidad As String = "SUM(CASE A.TIPO_PRECIO WHEN 1 THEN L.UD_REAL ELSE L.KG_REAL END)"
+                        Sql &= "," & Cantidad & " As Cantidad,CASE A.TIPO_PRECIO WHEN 1 THEN A.UD_FACT ELSE 'kg' END As Ud"
+                        Sql &= ",SUM(L." & VC & ")/NULLIF(" & Cantidad & ",0) As Precio"
+                    End If
+                    Sql &= " FROM " & Tabla("C", EsBackup) & " As C"
+                    Sql &= " JOIN " & ST.Core.Empresa.TablaTerceros & " T On T.COD_TERCERO=C.COD_TERCERO"
+                    Sql &= " JOIN " & Tabla("L", EsBackup) & " As L On L.COD_PEDIDO=C.COD_PEDIDO"
+                    Sql &= " LEFT JOIN ARTICULOS As A On A.COD_ARTICULO=L.COD_ARTICULO "
+                    Sql &= " WHERE 0<1"
+                    If Filtro_CL <> "" Then Sql &= " And " & Filtro_CL & " "
+                    Sql &= " GROUP BY " & Grupo & " ORDER BY " & Grupo
+
+                    Dim Titulos() As String = {"Compras por artículos", "Compras por artículos por ud de venta", "Compras por artículos y proveedores"}
+                    XtraGridManager.MostrarGrid_Listado(Titulos(Agrupar), Sql, "", Sesion.Db, , "StrT_AlbC_Informes", "ComprasPor" & Agrupar.ToString)
+
+                Catch ex As Exception
+                    MostrarError(ex)
+                End Try
+            End Function
+
         End Class
 
     End Class
