@@ -175,7 +175,7 @@ namespace SqlServerStandIn
             Cache.Clear();
         }
 
-        /// <summary>Kind of a column by name: 'T' text, 'D' date, 'N' other; tables of the statement first. '\0' when unknown.</summary>
+        /// <summary>Kind of a column by name: 'T' text, 'D' date, 'F' decimal or float, 'N' other; tables of the statement first. '\0' when unknown.</summary>
         internal char ColumnKind(string column, ICollection<string> tables)
         {
             if (_columns == null) LoadColumns();
@@ -210,7 +210,8 @@ namespace SqlServerStandIn
                         {
                             var type = (r["type"] as string ?? "").ToUpperInvariant();
                             var k = type.Contains("CHAR") || type.Contains("TEXT") || type.Contains("CLOB") ? 'T'
-                                  : type.Contains("DATE") || type.Contains("TIME") ? 'D' : 'N';
+                                  : type.Contains("DATE") || type.Contains("TIME") ? 'D'
+                                  : type.Contains("DEC") || type.Contains("NUM") || type.Contains("MONEY") || type.Contains("FLOA") || type.Contains("REAL") || type.Contains("DOUB") ? 'F' : 'N';
                             var col = r["name"].ToString();
                             if (!_columns.TryGetValue(col, out var l)) _columns[col] = l = new List<KeyValuePair<string, char>>();
                             l.Add(new KeyValuePair<string, char>(t, k));

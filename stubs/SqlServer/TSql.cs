@@ -221,6 +221,7 @@ namespace SqlServerStandIn
         {
             _tables = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
             Collect(st);
+            Divisions(st);
             var first = st[0].Kind == K.Word ? N.Bare(st[0].Text).ToUpperInvariant() : "";
             switch (first)
             {
@@ -270,6 +271,25 @@ namespace SqlServerStandIn
         }
 
         // ---------------------------------------------------------------- expressions
+        /// <summary>
+        /// SQL Server divides as decimal when a side is decimal; SQLite keeps whole values of DECIMAL columns
+        /// as integers and would make 91/6 15. A '/' whose term or divisor names a decimal column multiplies by 1.0 first.
+        /// </summary>
+        void Divisions(List<N> l)
+        {
+            bool Dec(N n) => n.Kind == K.Group ? n.Items.Any(Dec) : n.Kind == K.Word && !Keywords.Contains(n.Text) && _c.ColumnKind(n.Last, _tables) == 'F';
+            for (int i = 0; i < l.Count; i++)
+            {
+                if (l[i].Kind == K.Group) Divisions(l[i].Items);
+                if (l[i].Kind != K.Op || l[i].Text != "/") continue;
+                int r = Next(l, i), g = r < 0 ? -1 : Next(l, r);
+                bool dec = r >= 0 && (Dec(l[r]) || (l[r].Kind == K.Word && g >= 0 && l[g].Kind == K.Group && Dec(l[g])));
+                for (int j = i - 1; j >= 0 && !dec && (l[j].Kind == K.Ws || l[j].Kind == K.Group || l[j].Kind == K.Num || (l[j].Kind == K.Op && (l[j].Text == "*" || l[j].Text == "/")) ||
+                                                        (l[j].Kind == K.Word && !Keywords.Contains(l[j].Text))); j--) dec = Dec(l[j]);
+                if (dec) l[i].Text = "*1.0/";
+            }
+        }
+
         void Rewrite(List<N> l)
         {
             foreach (var n in l) if (n.Kind == K.Group) Rewrite(n.Items);
