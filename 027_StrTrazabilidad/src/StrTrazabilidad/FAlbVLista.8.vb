@@ -158,6 +158,17 @@ Partial Public Class FAlbVLista
     End Sub
 
     Private Sub DifPreciosRefMenuItem_Click(sender As Object, e As EventArgs) Handles DifPreciosRefMenuItem.Click
+        ListaDifPreciosRef(DimeFiltro("C", "L"))
+    End Sub
+
+    ' Actual › Mostrar precios de referencia: the same list for the note in focus only.
+    Private Sub ActualMostrarPreciosRefMenuItem_Click(sender As Object, e As EventArgs) Handles ActualMostrarPreciosRefMenuItem.Click
+        Dim cod As String = DimeCodPedidoActual(True)
+        If cod <> "" Then ListaDifPreciosRef("C.COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(cod))
+    End Sub
+
+    ' The lines' prices against Precio_ref for the notes of Filtro (a WHERE on C and L).
+    Private Sub ListaDifPreciosRef(Filtro As String)
         Try
             ' The reference price is per kg. For example, base 110, Precio_ref 2.00 and 50 kg give
             ' Importe_ref 100 and Diferencia 10.
@@ -166,7 +177,6 @@ Partial Public Class FAlbVLista
             ' T is joined only when CoFiltroTerceros has text, so nothing else in this query may
             ' refer to T otherwise.
             If CoFiltroTerceros.Text <> "" Then sSql &= " JOIN " & ModGlobal._ST.Core.Empresa.TablaTerceros & " T ON T.COD_TERCERO=C.COD_TERCERO"
-            Dim Filtro As String = DimeFiltro("C", "L")
             If Filtro <> "" Then
                 sSql &= " WHERE " & Filtro
             End If
