@@ -158,18 +158,19 @@ Partial Public Class FAlbVLista
     End Sub
 
     Private Sub DifPreciosRefMenuItem_Click(sender As Object, e As EventArgs) Handles DifPreciosRefMenuItem.Click
-        ListaDifPreciosRef(DimeFiltro("C", "L"))
+        ListaDifPreciosRef()
     End Sub
 
-    ' Actual › Mostrar precios de referencia: the same list for the note in focus only.
+    ' Actual › Mostrar precios de referencia: the same list, of the note in focus only.
     Private Sub ActualMostrarPreciosRefMenuItem_Click(sender As Object, e As EventArgs) Handles ActualMostrarPreciosRefMenuItem.Click
         Dim cod As String = DimeCodPedidoActual(True)
-        If cod <> "" Then ListaDifPreciosRef("C.COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(cod))
+        If cod <> "" Then ListaDifPreciosRef(cod)
     End Sub
 
-    ' The lines' prices against Precio_ref for the notes of Filtro (a WHERE on C and L).
-    Private Sub ListaDifPreciosRef(Filtro As String)
+    ' The lines' prices against Precio_ref for the list's filter; with CodPedido, only that note's rows.
+    Private Sub ListaDifPreciosRef(Optional CodPedido As String = "")
         Try
+            Dim Filtro As String = DimeFiltro("C", "L")
             ' The reference price is per kg. For example, base 110, Precio_ref 2.00 and 50 kg give
             ' Importe_ref 100 and Diferencia 10.
             Dim sSql As String = "SELECT C.Cod_pedido,C.SIGES_CDSERIE Serie,C.SIGES_CDNUMERO Número,L.SIGES_NMLINEA AS Línea,C.COD_TERCERO Cliente,C.Nombre_tercero Nombre,L.COD_ARTICULO AS Código,L.Concepto,L.UD_REAL AS UD,L.KG_REAL AS KG,L.Precio" & sDiv & ",L.BASE" & sDiv & ",L.Precio_ref,L.Precio_REF*L.KG_REAL AS Importe_ref,L.Base" & sDiv & "-L.Precio_REF*L.KG_REAL AS Diferencia "
@@ -181,6 +182,13 @@ Partial Public Class FAlbVLista
                 sSql &= " WHERE " & Filtro
             End If
             sSql &= " ORDER BY SIGES_CDEJERCI,SIGES_CDSERIE,SIGES_CDNUMERO,L.COD_PEDIDO,L.SIGES_NMLINEA"
+            If CodPedido <> "" Then
+                Dim dt As DataTable = _Sesion.Db.DataTable(sSql)
+                Dim filas = dt.AsEnumerable.Where(Function(r) r("Cod_pedido").ToString = CodPedido)
+                Dim dtNota As DataTable = If(filas.Any, filas.CopyToDataTable, dt.Clone)
+                XtraGridManager.MostrarGrid_Listado("Diferencias con precios de referencia", dtNota, "", "", "StrT_AlbV_InformeListaLin", "ListaAlbV")
+                Exit Sub
+            End If
             XtraGridManager.MostrarGrid_Listado("Diferencias con precios de referencia", sSql, "",
                                      _Sesion.Db, "",
                                     "StrT_AlbV_InformeListaLin", "ListaAlbV", False, Nothing)
