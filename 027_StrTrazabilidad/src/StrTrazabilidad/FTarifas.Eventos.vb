@@ -83,6 +83,14 @@ Namespace StrTrazabilidad
             StrT.Datos.Tarifas.VerHistorico(TTarifa.Text, TArticulo.Text, sender Is HistóricoEnTablaDeBackupToolStripMenuItem)
         End Sub
 
+        Private Sub CompararConOtrasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CompararConOtrasToolStripMenuItem.Click
+            StrT.Datos.Tarifas.CompararPrecios(TTarifa.Text, TFecha.Text)
+        End Sub
+
+        Private Sub LimpiarTablaDeTarifasMenuItem_Click(sender As Object, e As EventArgs) Handles LimpiarTablaDeTarifasMenuItem.Click
+            If StrT.Datos.Tarifas.LimpiarTabla() Then RellenaLista()
+        End Sub
+
         Private Sub CopiarTarifaActualSobreOtraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopiarTarifaActualSobreOtraToolStripMenuItem.Click
             StrT.Datos.Tarifas.CopiarPrecios(TTarifa.Text, "")
         End Sub

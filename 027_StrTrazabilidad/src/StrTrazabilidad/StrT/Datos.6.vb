@@ -278,6 +278,62 @@ Partial Public Class Datos
             End Try
         End Function
 
+        ''' <summary>
+        ''' Moves the company's prices dropped up to the working date (FECHA_BAJA set, the working day
+        ''' included) from TB_TARIFA_LIN to TB_TARIFA_BAK, which has the same columns; a later drop stays.
+        ''' </summary>
+        Public Shared Function LimpiarTabla() As Boolean
+            Try
+                If Not _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TARIFAS_EDITAR", True) Then Exit Function
+                If MsgBox("¿Está seguro de pasar a la tabla de back-up los precios dados de baja hasta el " & Format(_ST.Core.Fecha, "d") & "?",
+                          MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Function
+                Dim sCondi As String = " WHERE EMPRESA={0} AND FECHA_BAJA<{1}"
+                Dim Valores() As Object = {_ST.Core.Sistema.Empresa.Codigo, _ST.Core.Fecha.Date.AddDays(1)}
+                ' Copy and delete go together: a different count undoes both.
+                _Sesion.Db.Transaccion("B")
+                Dim nReg As Integer = _Sesion.Db.EjecutarSqlParametros("INSERT INTO TB_TARIFA_BAK SELECT * FROM TB_TARIFA_LIN" & sCondi, Valores)
+                If nReg > 0 AndAlso _Sesion.Db.EjecutarSqlParametros("DELETE FROM TB_TARIFA_LIN" & sCondi, Valores) = nReg Then
+                    _Sesion.Db.Transaccion("C")
+                Else
+                    _Sesion.Db.Transaccion("R")
+                    nReg = 0
+                End If
+                MsgBox(nReg & " precios pasados a la tabla de back-up")
+                Return nReg > 0
+            Catch ex As Exception
+                If _Sesion.Db.HayTransaccion Then _Sesion.Db.Transaccion("R")
+                MostrarError(ex)
+            End Try
+        End Function
+
+        ''' <summary>
+        ''' Each price of Tarifa in force at Fecha (as ListaPreciosVigentes) beside the price in force
+        ''' of the same article and thresholds in each other list chosen, and the difference.
+        ''' </summary>
+        Public Shared Function CompararPrecios(Tarifa As String, Optional Fecha As String = "") As Boolean
+            Try
+                If Tarifa = "" Then
+                    MsgBox("Debe indicar la tarifa")
+                    Return False
+                End If
+                Dim Otras As String = Seleccionar(, True, , "Seleccione tarifas a comparar")
+                If Otras = "" Then Return False
+                Dim q = _Sesion.Db.SQL
+                Dim Fec As String = q.A_Fecha(If(IsDate(Fecha), CDate(Fecha), Now))
+                Dim sSql As String = "SELECT L.ARTICULO AS CODIGO,A.NOMBRE AS CONCEPTO,L.PESO_MAYOR_A AS PESO,L.UDS_MAYOR_A AS UDS,L.PRECIO,L.DIVISA" &
+                                     ",O.TARIFA AS OTRA_TARIFA,O.PRECIO AS OTRO_PRECIO,O.DIVISA AS OTRA_DIVISA,O.PRECIO-L.PRECIO AS DIFERENCIA" &
+                                     " FROM TB_TARIFA_LIN L LEFT JOIN ARTICULOS A ON A.COD_ARTICULO=L.ARTICULO" &
+                                     " LEFT JOIN TB_TARIFA_LIN O ON O.EMPRESA=L.EMPRESA AND O.ARTICULO=L.ARTICULO AND O.PESO_MAYOR_A=L.PESO_MAYOR_A AND O.UDS_MAYOR_A=L.UDS_MAYOR_A" &
+                                     " AND O.FECHA_ALTA<=" & Fec & " AND (O.FECHA_BAJA IS NULL OR O.FECHA_BAJA>" & Fec & ")" & q.DimeFiltroSucesivo("O", "TARIFA", Otras, , , ";") &
+                                     " WHERE L.EMPRESA=" & q.PonComillas(_ST.Core.Sistema.Empresa.Codigo) & " AND L.TARIFA=" & q.PonComillas(Tarifa) &
+                                     " AND L.FECHA_ALTA<=" & Fec & " AND (L.FECHA_BAJA IS NULL OR L.FECHA_BAJA>" & Fec & ")" &
+                                     " ORDER BY L.ARTICULO,L.PESO_MAYOR_A,L.UDS_MAYOR_A,O.TARIFA"
+                Return XtraGridManager.MostrarGrid_Listado("Comparar tarifa " & Tarifa & " con " & Otras, sSql, "", _Sesion.Db, , "TarifaComparar", "x")
+            Catch ex As Exception
+                MostrarError(ex)
+            End Try
+        End Function
+
         Public Shared Function PantallaNueva() As Boolean
             Try
                 If Not _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TARIFAS_NUEVO") Then Exit Function
