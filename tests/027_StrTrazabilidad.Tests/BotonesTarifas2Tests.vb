@@ -31,16 +31,18 @@ Public Class BotonesTarifas2Tests
     End Function
 
     ' Limpiar, confirmed: the dropped prices of every list go to the back-up, the valid ones and the
-    ' later drop stay; the list refilled; Histórico en tabla de back-up shows HL1's HLA two.
+    ' later drop stay; the list (Normales: dropped ones too) refilled; Histórico en tabla de back-up shows HL1's HLA two.
     <Fact>
     Public Sub LimpiarTabla_PasaLasBajasAlBackUp_YElHistoricoLasMuestra()
         Using b As New Base027
             Dim f = Tarifas(b)
+            Base027.Clic(Base027.Ctl(f, "RehacerListaMenuItem"))
+            Dim gr = DirectCast(Base027.Ctl(f, "DataGr"), StrControles.StrGrid).StrGr
+            Assert.Equal(3, gr.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
             b.Dialogos.Respuesta = DialogResult.Yes
             Base027.Clic(Base027.Ctl(f, "LimpiarTablaDeTarifasMenuItem"))
             Assert.Equal("HL1HLA1,HL1HLA2,HL2HLA1", Lineas(b, "TB_TARIFA_BAK"))
             Assert.Equal("HL1HLA3,HL1HLB1,HL2HLA2", Lineas(b, "TB_TARIFA_LIN"))
-            Dim gr = DirectCast(Base027.Ctl(f, "DataGr"), StrControles.StrGrid).StrGr
             Assert.Equal(1, gr.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
             ' The table name kept (TB_TARIFA_BAK), no date limit.
             b.Dialogos.Acciones("Form") = Sub(w) Responder(w, If(CerradorDialogos.Todos(w).OfType(Of Label).Any(Function(l) l.Text.Contains("Ignorar")), "", Nothing))

@@ -24,8 +24,8 @@ Namespace StrTrazabilidad
                                     " WHERE L.EMPRESA=" & q.PonComillas(_ST.Core.Sistema.Empresa.Codigo) &
                                     q.DimeFiltroSucesivo("L", "TARIFA", TTarifa.Text, False, False, ";") &
                                     q.DimeFiltroSucesivo("L", "ARTICULO", TArticulo.Text, False, False, ";")
-                If OTipo_0.Checked Then Sql &= " AND L.FECHA_BAJA IS NULL"
-                If OTipo_1.Checked Then Sql &= " AND L.FECHA_BAJA IS NOT NULL"
+                If OTipo_0.Checked Then Sql &= " AND (L.CH_OFERTA=0 OR L.CH_OFERTA IS NULL)"
+                If OTipo_1.Checked Then Sql &= " AND L.CH_OFERTA=1"
                 Sql &= " ORDER BY L.TARIFA,L.ARTICULO,L.ORDEN"
                 Return _Sesion.Db.DataGr_RellenaLista(DataGr.StrGr, Nothing, Sql)
             Catch ex As Exception
