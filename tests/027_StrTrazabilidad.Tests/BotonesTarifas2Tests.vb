@@ -1,5 +1,5 @@
 ''' <summary>
-''' FTarifas' Operaciones › Limpiar tabla de tarifas (Back-up) and Tarifa actual › Comparar con otras,
+''' FTarifas' Operaciones › Limpiar tabla de tarifas (Back-up),
 ''' clicked on the price lists screen FMain's tariffs menu opens.
 ''' </summary>
 Public Class BotonesTarifas2Tests
@@ -70,22 +70,6 @@ Public Class BotonesTarifas2Tests
             Base027.Clic(Base027.Ctl(f, "LimpiarTablaDeTarifasMenuItem"))
             Assert.Equal("", Lineas(b, "TB_TARIFA_BAK"))
             Assert.Equal("HL1HLA1,HL1HLA2,HL1HLA3,HL1HLB1,HL2HLA1,HL2HLA2", Lineas(b, "TB_TARIFA_LIN"))
-        End Using
-    End Sub
-
-    ' Comparar con otras, HL2 chosen: HL1's valid HLA price 5 beside HL2's 7, difference 2.
-    <Fact>
-    Public Sub CompararConOtras_PrecioVigenteJuntoAlDeLaOtra()
-        Using b As New Base027
-            Dim f = Tarifas(b)
-            Elegir(b, "HL2")
-            Base027.Clic(Base027.Ctl(f, "CompararConOtrasToolStripMenuItem"))
-            Dim h = DirectCast(Base027.Abierto("FGridLista"), DorraLor.FGridLista)
-            Dim v = h.StrGrid.GridV
-            Assert.Equal(2, v.RowCount)
-            Assert.Equal("HLA|HL2", v.GetRowCellValue(0, "CODIGO") & "|" & v.GetRowCellValue(0, "OTRA_TARIFA"))
-            Assert.Equal({5.0, 7.0, 2.0}, {"PRECIO", "OTRO_PRECIO", "DIFERENCIA"}.Select(Function(c) CDbl(v.GetRowCellValue(0, c))).ToArray)
-            h.Close()
         End Using
     End Sub
 

@@ -83,10 +83,6 @@ Namespace StrTrazabilidad
             StrT.Datos.Tarifas.VerHistorico(TTarifa.Text, TArticulo.Text, sender Is HistóricoEnTablaDeBackupToolStripMenuItem)
         End Sub
 
-        Private Sub CompararConOtrasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CompararConOtrasToolStripMenuItem.Click
-            StrT.Datos.Tarifas.CompararPrecios(TTarifa.Text, TFecha.Text)
-        End Sub
-
         Private Sub LimpiarTablaDeTarifasMenuItem_Click(sender As Object, e As EventArgs) Handles LimpiarTablaDeTarifasMenuItem.Click
             If StrT.Datos.Tarifas.LimpiarTabla() Then RellenaLista()
         End Sub

@@ -306,34 +306,6 @@ Partial Public Class Datos
             End Try
         End Function
 
-        ''' <summary>
-        ''' Each price of Tarifa in force at Fecha (as ListaPreciosVigentes) beside the price in force
-        ''' of the same article and thresholds in each other list chosen, and the difference.
-        ''' </summary>
-        Public Shared Function CompararPrecios(Tarifa As String, Optional Fecha As String = "") As Boolean
-            Try
-                If Tarifa = "" Then
-                    MsgBox("Debe indicar la tarifa")
-                    Return False
-                End If
-                Dim Otras As String = Seleccionar(, True, , "Seleccione tarifas a comparar")
-                If Otras = "" Then Return False
-                Dim q = _Sesion.Db.SQL
-                Dim Fec As String = q.A_Fecha(If(IsDate(Fecha), CDate(Fecha), Now))
-                Dim sSql As String = "SELECT L.ARTICULO AS CODIGO,A.NOMBRE AS CONCEPTO,L.PESO_MAYOR_A AS PESO,L.UDS_MAYOR_A AS UDS,L.PRECIO,L.DIVISA" &
-                                     ",O.TARIFA AS OTRA_TARIFA,O.PRECIO AS OTRO_PRECIO,O.DIVISA AS OTRA_DIVISA,O.PRECIO-L.PRECIO AS DIFERENCIA" &
-                                     " FROM TB_TARIFA_LIN L LEFT JOIN ARTICULOS A ON A.COD_ARTICULO=L.ARTICULO" &
-                                     " LEFT JOIN TB_TARIFA_LIN O ON O.EMPRESA=L.EMPRESA AND O.ARTICULO=L.ARTICULO AND O.PESO_MAYOR_A=L.PESO_MAYOR_A AND O.UDS_MAYOR_A=L.UDS_MAYOR_A" &
-                                     " AND O.FECHA_ALTA<=" & Fec & " AND (O.FECHA_BAJA IS NULL OR O.FECHA_BAJA>" & Fec & ")" & q.DimeFiltroSucesivo("O", "TARIFA", Otras, , , ";") &
-                                     " WHERE L.EMPRESA=" & q.PonComillas(_ST.Core.Sistema.Empresa.Codigo) & " AND L.TARIFA=" & q.PonComillas(Tarifa) &
-                                     " AND L.FECHA_ALTA<=" & Fec & " AND (L.FECHA_BAJA IS NULL OR L.FECHA_BAJA>" & Fec & ")" &
-                                     " ORDER BY L.ARTICULO,L.PESO_MAYOR_A,L.UDS_MAYOR_A,O.TARIFA"
-                Return XtraGridManager.MostrarGrid_Listado("Comparar tarifa " & Tarifa & " con " & Otras, sSql, "", _Sesion.Db, , "TarifaComparar", "x")
-            Catch ex As Exception
-                MostrarError(ex)
-            End Try
-        End Function
-
         Public Shared Function PantallaNueva() As Boolean
             Try
                 If Not _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TARIFAS_NUEVO") Then Exit Function
