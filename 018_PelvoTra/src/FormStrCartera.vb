@@ -12,6 +12,8 @@ Public Class FormStrCartera
     Public ReadOnly Gr As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
     Public ReadOnly BPendientes As New ToolStripButton("Sólo pendientes") With {.CheckOnClick = True}
     Private ReadOnly LInfo As New ToolStripLabel
+    ''' <summary>The entries still pending ("Sólo pendientes"): not paid, and not grouped into another.</summary>
+    Public Const Pendientes As String = "C.PAGADO='F' AND C.PADREAGRU IS NULL"
 
     Public Sub New(nax As CnxNax, db As SW.__DB, condicion As String, soloPendientes As Boolean)
         _nax = nax
@@ -36,7 +38,7 @@ Public Class FormStrCartera
                             "C.DOCPAG, C.CODBAN, C.RECIBIR, C.PAGADO, C.FECHAPAGO, C.PADREAGRU FROM CARTERA C " &
                             "LEFT JOIN PROVEED P ON C.COBPAG='P' AND P.CODPRO=C.CODTERCERO LEFT JOIN CLIENTES L ON C.COBPAG='C' AND L.CODCLI=C.CODTERCERO WHERE 1=1"
         If _condicion <> "" Then sql &= " AND (" & _condicion & ")"
-        If BPendientes.Checked Then sql &= " AND C.PAGADO='F' AND C.PADREAGRU IS NULL"
+        If BPendientes.Checked Then sql &= " AND " & Pendientes
         Dim dt As DataTable = _db.DataTable(sql & " ORDER BY C.FECHA, C.IDCARTERA")
         Gr.DataSource = dt
         LInfo.Text = If(dt Is Nothing, "", dt.Rows.Count & " efectos, " & Format(dt.AsEnumerable.Sum(Function(r) _db.A_Double(r("IMPORTE"))), "#,##0.00"))

@@ -44,6 +44,19 @@ Namespace StrTrazabilidad
             Return Cartera("C.CODTERCERO=" & _Sesion.Db.SQL.PonComillas(codTercero) & If(condicion = "", "", " AND " & condicion), True, titulo & " " & codTercero)
         End Function
 
+        ''' <summary>
+        ''' The third party's pending effects that meet each condition (those PantallaCarteraTercero shows): for each,
+        ''' {count, amount, overdue count, overdue amount}, overdue when due before today. Nothing without A3's database.
+        ''' </summary>
+        Public Shared Function ResumenCarteraTercero(codTercero As String, condiciones() As String) As Double()()
+            Dim db As SW.__DB = Nothing
+            If Not ConectarBBDD(db) Then MsgBox("Error conectando con a3") : Return Nothing
+            Dim sumas = condiciones.Select(Function(c) "(" & If(c = "", "1=1", c) & ")").SelectMany(Function(c) {c, c & " AND C.FECHA<@p1"}).
+                Select(Function(c) "SUM(CASE WHEN " & c & " THEN 1 ELSE 0 END),SUM(CASE WHEN " & c & " THEN C.IMPORTE ELSE 0 END)")
+            Dim r = ConsultaDT(db, "SELECT " & String.Join(",", sumas) & " FROM CARTERA C WHERE C.CODTERCERO=@p0 AND " & PelvoTra.FormStrCartera.Pendientes, codTercero, Today).Rows(0)
+            Return condiciones.Select(Function(c, i) Enumerable.Range(4 * i, 4).Select(Function(j) SL.__DB.__A_Double(r(j))).ToArray).ToArray
+        End Function
+
         ''' <summary>The effects to collect (False) or to pay (True).</summary>
         Public Shared Function PantallaListaEfectos(esCompra As Boolean) As Boolean
             Return Cartera("C.COBPAG=" & If(esCompra, "'P'", "'C'"), False, If(esCompra, "Efectos de compra", "Efectos de venta"))

@@ -8,17 +8,39 @@ Namespace StrTrazabilidad
             If e.KeyCode = Keys.F12 Then _ST.Core.Empresa.Siglas.WinPantallaSeleccionar(CType(sender, TextBox), "{Codigo},{Nombre}")
         End Sub
 
-        ' The "..." of the a3ERP effects open the third party's effects in the A3 portfolio.
-        Private Sub BNexusEnCartera_Click(sender As Object, e As EventArgs) Handles BNexusEnCartera.Click
-            ClNexus.PantallaCarteraTercero(_CodTercero, "", "Efectos en cartera")
+        ' The rows of the a3ERP effects: the condition that their "..." and Actualizar datos put on the third party's pending
+        ' effects in A3's portfolio, and the title. Effects remitted to the bank (PADREREME) are the discounted ones, no
+        ' longer pending collection from the customer; the risk is both.
+        Private Shared ReadOnly FilasNexus As New Dictionary(Of String, String()) From {
+            {"EnCartera", {"", "Efectos en cartera"}}, {"PteCobro", {"C.COBPAG='C' AND C.PADREREME IS NULL", "Pendiente cobro"}},
+            {"Descontado", {"C.COBPAG='C' AND C.PADREREME IS NOT NULL", "Efectos descontados"}}, {"PteRecibir", {"C.COBPAG='C' AND C.RECIBIR='T'", "Pendiente recibir"}}}
+
+        ' The "..." of the a3ERP effects open the third party's effects of that row in the A3 portfolio.
+        Private Sub BNexus_Click(sender As Object, e As EventArgs) Handles BNexusEnCartera.Click, BNexusPteCobro.Click, BNexusDescontado.Click, BNexusPteRecibir.Click
+            Dim fila = FilasNexus(CType(sender, Control).Name.Substring(6))
+            ClNexus.PantallaCarteraTercero(_CodTercero, fila(0), fila(1))
         End Sub
 
-        Private Sub BNexusPteCobro_Click(sender As Object, e As EventArgs) Handles BNexusPteCobro.Click
-            ClNexus.PantallaCarteraTercero(_CodTercero, "C.COBPAG='C'", "Pendiente cobro")
+        ' Actualizar datos: the count and amount of each row, of all its effects and of the overdue ones.
+        Private Sub TSB_Nexus_Click(sender As Object, e As EventArgs) Handles TSB_Nexus.Click
+            Dim v = ClNexus.ResumenCarteraTercero(_CodTercero, FilasNexus.Values.Select(Function(f) f(0)).ToArray)
+            If v Is Nothing Then Return
+            For i = 0 To FilasNexus.Count - 1
+                For j = 0 To 1
+                    Dim nombre = FilasNexus.Keys.ElementAt(i) & If(j = 0, "", "Vencido")
+                    GrA3erp.Controls("NexusN" & nombre).Text = CStr(v(i)(2 * j))
+                    GrA3erp.Controls("Nexus" & nombre).Text = Format(v(i)(2 * j + 1), "#,##0.00")
+                Next
+            Next
         End Sub
 
-        Private Sub BNexusPteRecibir_Click(sender As Object, e As EventArgs) Handles BNexusPteRecibir.Click
-            ClNexus.PantallaCarteraTercero(_CodTercero, "C.COBPAG='C' AND C.RECIBIR='T'", "Pendiente recibir")
+        ' The risk in a3ERP is the pending collection plus the discounted effects, in each cell.
+        Private Sub NexusRiesgo_TextChanged(sender As Object, e As EventArgs) Handles NexusPteCobro.TextChanged, NexusPteCobroVencido.TextChanged,
+                NexusNPteCobro.TextChanged, NexusNPteCobroVencido.TextChanged, NexusDescontado.TextChanged, NexusDescontadoVencido.TextChanged,
+                NexusNDescontado.TextChanged, NexusNDescontadoVencido.TextChanged
+            Dim riesgo = CType(sender, Control).Name.Replace("PteCobro", "Riesgo").Replace("Descontado", "Riesgo")
+            Dim suma = {"PteCobro", "Descontado"}.Sum(Function(f) SL.__DB.__A_Double(GrA3erp.Controls(riesgo.Replace("Riesgo", f)).Text))
+            GrA3erp.Controls(riesgo).Text = Format(suma, If(riesgo.StartsWith("NexusN"), "0", "#,##0.00"))
         End Sub
 
         ' The "..." of the a3ERP risk shows the customer's risk (credit granted, invoices and notes pending), as the list's Riesgo does.
