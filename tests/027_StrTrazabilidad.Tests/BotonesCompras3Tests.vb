@@ -34,7 +34,6 @@ Public Class BotonesCompras3Tests
     End Function
 
     ' The item clicked; the grid it shows as "title: row ; row", each row its columns given.
-    ' (Amounts with cents: the SQLite stand-in divides two whole sums as integers.)
     Private Shared Function Informe(b As Base027, item As String, ParamArray columnas() As String) As String
         Base027.Clic(Base027.Ctl(Lista(b), item))
         Dim g = DirectCast(Base027.Abierto("FGridLista"), DorraLor.FGridLista)
