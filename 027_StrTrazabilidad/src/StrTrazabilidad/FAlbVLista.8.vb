@@ -220,6 +220,23 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
+    ' The lines of closed notes whose goods served (UD_SERV, KG_SERV, copied from the note at its first close) differ
+    ' from those on the note now, as Líneas sin precio lists its lines.
+    Private Sub DiferenciasEntreMercancíaServidaYAlbaraneadaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DiferenciasEntreMercancíaServidaYAlbaraneadaToolStripMenuItem.Click
+        Try
+            Dim sSql As String = "SELECT C.Cod_pedido,C.SIGES_CDSERIE Serie,C.SIGES_CDNUMERO Número,L.SIGES_NMLINEA AS Línea,C.COD_TERCERO Cliente,C.Nombre_tercero Nombre,L.COD_ARTICULO AS Código,L.Concepto,L.UD_SERV AS [UD servidas],L.UD_REAL AS UD,L.KG_SERV AS [KG servidos],L.KG_REAL AS KG,COALESCE(L.KG_SERV,0)-COALESCE(L.KG_REAL,0) AS [Diferencia KG]"
+            sSql &= " FROM " & ModGlobal._ST.Core.Empresa.Docs.TablaAlbVCab & " C JOIN " & ModGlobal._ST.Core.Empresa.Docs.TablaAlbVLin & " L ON C.COD_PEDIDO=L.COD_PEDIDO"
+            If CoFiltroTerceros.Text <> "" Then sSql &= " JOIN " & ModGlobal._ST.Core.Empresa.TablaTerceros & " T ON T.COD_TERCERO=C.COD_TERCERO"
+            sSql &= " WHERE C.FECHA_CIERRE IS NOT NULL AND (COALESCE(L.UD_SERV,0)<>COALESCE(L.UD_REAL,0) OR COALESCE(L.KG_SERV,0)<>COALESCE(L.KG_REAL,0))"
+            Dim Filtro As String = DimeFiltro("C", "L")
+            If Filtro <> "" Then sSql &= " AND " & Filtro
+            sSql &= " ORDER BY SIGES_CDEJERCI,SIGES_CDSERIE,SIGES_CDNUMERO,L.COD_PEDIDO,SIGES_NMLINEA"
+            XtraGridManager.MostrarGrid_Listado("Diferencias entre mercancía servida y albaraneada", sSql, "", _Sesion.Db, "", "StrT_AlbV_DifServida", "", False, Nothing)
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
     Private Sub LineasPrecioMayorValorMenuItem_Click(sender As Object, e As EventArgs) Handles LineasPrecioMayorValorMenuItem.Click
         Try
             Dim tx As String = ""
