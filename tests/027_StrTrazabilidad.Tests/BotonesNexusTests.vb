@@ -8,23 +8,13 @@ Public Class BotonesNexusTests
     ' A3's company database with the effects of H37N: to collect overdue (100) and not (40, to be
     ' received), paid (500), remitted to the bank (25); and one of H37X. The card of H37N open.
     Private Shared Function Ficha(b As Base027) As Form
-        IO.File.Delete(IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), "A3EMP1.db"))
-        Dim a3 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=A3EMP1", "A3EMP1")
-        For Each t In Text.RegularExpressions.Regex.Split(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "A3ERP.Empresa.sql")), "^\s*GO\s*$|;[ \t]*\r?$", Text.RegularExpressions.RegexOptions.Multiline)
-            t = Text.RegularExpressions.Regex.Replace(t, "^\s*--.*$", "", Text.RegularExpressions.RegexOptions.Multiline).Trim
-            If t <> "" Then a3.EjecutarSql(t, False)
-        Next
+        Dim a3 = Respuestas.A3(b)
         For Each c In {(1, "H37N", -10, 100, "F", "F", CObj(DBNull.Value)), (2, "H37N", 20, 40, "T", "F", DBNull.Value), (3, "H37N", -5, 500, "F", "T", DBNull.Value),
                        (4, "H37N", 30, 25, "F", "F", 7), (5, "H37X", -1, 60, "F", "F", DBNull.Value)}
             a3.EjecutarSqlParametros("INSERT INTO CARTERA (IDCARTERA,PROCEDE,PROCEDEID,COBPAG,CODTERCERO,FECHA,IMPORTE,RECIBIR,PAGADO,PADREREME) VALUES ({0},'EF',0,'C',{1},{2},{3},{4},{5},{6})",
                                      {c.Item1, c.Item2, Today.AddDays(c.Item3), c.Item4, c.Item5, c.Item6, c.Item7})
         Next
         a3.Conexion.Close()
-        For Each p In {("NexusEmpresa", "1"), ("NexusCadenaConexion", "server=(local);database=A3EMP1")}
-            b.Sql("DELETE FROM TB_CONFIG WHERE PARAMETRO='" & p.Item1 & "'")
-            b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('" & p.Item1 & "','" & p.Item2 & "','*','*','*')")
-        Next
-        b.ST.Core.IniciarParametros = True
         b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H37N'")
         b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION) VALUES ('H37N','Carnes H37N','A')")
         Return b.Mostrar(New StrTrazabilidad.FTercero With {._CodTercero = "H37N"})
@@ -41,24 +31,16 @@ Public Class BotonesNexusTests
     End Function
 
     ' Actualizar datos: the pending effects of H37N (the paid one and H37X's left out), and the
-    ' overdue ones among them.
+    ' overdue ones among them; the risk row is pending collection plus the discounted effects
+    ' (remitted to the bank).
     <Fact>
-    Public Sub ActualizarDatos_CuentaLosEfectosPendientesYVencidos()
+    Public Sub ActualizarDatos_CuentaLosEfectosPendientesYVencidos_YElRiesgo()
         Using b As New Base027
             Dim f = Ficha(b)
             Base027.Clic(Base027.Ctl(f, "TSB_Nexus"))
             Assert.Equal("3 " & Importe(165) & " / 1 " & Importe(100), Fila(f, "EnCartera"))
             Assert.Equal("2 " & Importe(140) & " / 1 " & Importe(100), Fila(f, "PteCobro"))
             Assert.Equal("1 " & Importe(40) & " / 0 " & Importe(0), Fila(f, "PteRecibir"))
-        End Using
-    End Sub
-
-    ' The risk row is pending collection plus the discounted effects (remitted to the bank).
-    <Fact>
-    Public Sub ActualizarDatos_RiesgoEsPendienteMasDescontado()
-        Using b As New Base027
-            Dim f = Ficha(b)
-            Base027.Clic(Base027.Ctl(f, "TSB_Nexus"))
             Assert.Equal("1 " & Importe(25) & " / 0 " & Importe(0), Fila(f, "Descontado"))
             Assert.Equal("3 " & Importe(165) & " / 1 " & Importe(100), Fila(f, "Riesgo"))
         End Using

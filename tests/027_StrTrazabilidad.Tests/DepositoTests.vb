@@ -201,32 +201,11 @@ Public Class DepositoTests
         End Using
     End Sub
 
-    ' A3's system and company databases (the A3ERP stand-in's scripts, GO between batches).
-    Private Shared Sub CrearA3()
-        Dim bin = AppDomain.CurrentDomain.BaseDirectory
-        For Each d In {("A3ERP", {"A3ERP.Sistema.sql", "A3ERP.Datos.sql"}), ("A3EMP1", {"A3ERP.Empresa.sql"})}
-            IO.File.Delete(IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), d.Item1 & ".db"))
-            Dim db As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=" & d.Item1, d.Item1)
-            For Each archivo In d.Item2
-                For Each t In Text.RegularExpressions.Regex.Split(IO.File.ReadAllText(IO.Path.Combine(bin, archivo)), "^\s*GO\s*$|;[ \t]*\r?$", Text.RegularExpressions.RegexOptions.Multiline)
-                    t = Text.RegularExpressions.Regex.Replace(t, "^\s*--.*$", "", Text.RegularExpressions.RegexOptions.Multiline).Trim
-                    If t <> "" Then db.EjecutarSql(t, False)
-                Next
-            Next
-            db.Conexion.Close()
-        Next
-    End Sub
-
     <Fact>
     Public Sub CarteraA3_EfectosGenerados_SeAgrupanEnUno()
         Using b As New Base027
             Maestros(b)
-            CrearA3()
-            ' The A3ERP company and database (Opciones › Parámetros), read again as a new session does.
-            For Each p In {("NexusEmpresa", "1"), ("NexusCadenaConexion", "server=(local);database=A3EMP1")}
-                b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('" & p.Item1 & "','" & p.Item2 & "','*','*','*')")
-            Next
-            b.ST.Core.IniciarParametros = True
+            Respuestas.A3(b).Conexion.Close()
             Dim m = b.Mostrar(New LorvaRa.FMain)
             ' Administrador › A3erp › Generar apuntes de cartera: two effects to collect from C4, pasted as from Excel.
             Base027.Llamar(m, "GenerarApuntesDeCarteraToolStripMenuItem_Click", m, EventArgs.Empty)

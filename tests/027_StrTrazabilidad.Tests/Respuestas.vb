@@ -119,6 +119,30 @@ Public Module Respuestas
         b.ST.Core.IniciarParametros = True
     End Sub
 
+    ' A3's system and company databases made anew from the A3ERP stand-in's scripts (GO between
+    ' batches), the program's A3 company and database (Opciones › Parámetros) pointing at them and
+    ' read again as a new session does; the company database, for the test's rows.
+    Public Function A3(b As Base027) As SW.__DB
+        Dim db As SW.__DB = Nothing
+        For Each d In {("A3ERP", {"A3ERP.Sistema.sql", "A3ERP.Datos.sql"}), ("A3EMP1", {"A3ERP.Empresa.sql"})}
+            IO.File.Delete(IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), d.Item1 & ".db"))
+            db = New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=" & d.Item1, d.Item1)
+            For Each archivo In d.Item2
+                For Each t In Text.RegularExpressions.Regex.Split(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, archivo)), "^\s*GO\s*$|;[ \t]*\r?$", Text.RegularExpressions.RegexOptions.Multiline)
+                    t = Text.RegularExpressions.Regex.Replace(t, "^\s*--.*$", "", Text.RegularExpressions.RegexOptions.Multiline).Trim
+                    If t <> "" Then db.EjecutarSql(t, False)
+                Next
+            Next
+            db.Conexion.Close()
+        Next
+        For Each p In {("NexusEmpresa", "1"), ("NexusCadenaConexion", "server=(local);database=A3EMP1")}
+            b.Sql("DELETE FROM TB_CONFIG WHERE PARAMETRO='" & p.Item1 & "'")
+            b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('" & p.Item1 & "','" & p.Item2 & "','*','*','*')")
+        Next
+        b.ST.Core.IniciarParametros = True
+        Return db
+    End Function
+
     ' The third-party list (FTercerosLista) filtered to one code, showing its one row.
     Friend Function ListaTerceros(b As Base027, cod As String) As StrTrazabilidad.FTercerosLista
         Dim f = b.Mostrar(New StrTrazabilidad.FTercerosLista)

@@ -69,23 +69,12 @@ Public Class TercerosMenusTests
     <Fact>
     Public Sub Ficha_EfectosDeA3DelTercero()
         Using b As New Base027
-            Dim bin = AppDomain.CurrentDomain.BaseDirectory
-            IO.File.Delete(IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), "A3EMP1.db"))
-            Dim a3 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=A3EMP1", "A3EMP1")
-            For Each t In Text.RegularExpressions.Regex.Split(IO.File.ReadAllText(IO.Path.Combine(bin, "A3ERP.Empresa.sql")), "^\s*GO\s*$|;[ \t]*\r?$", Text.RegularExpressions.RegexOptions.Multiline)
-                t = Text.RegularExpressions.Regex.Replace(t, "^\s*--.*$", "", Text.RegularExpressions.RegexOptions.Multiline).Trim
-                If t <> "" Then a3.EjecutarSql(t, False)
-            Next
+            Dim a3 = Respuestas.A3(b)
             ' Two effects of T930 (one to be received) and one of another third party.
             For Each c In {"1,'T930','T'", "2,'T930','F'", "3,'T999','T'"}
                 a3.EjecutarSql("INSERT INTO CARTERA (IDCARTERA,PROCEDE,PROCEDEID,COBPAG,CODTERCERO,RECIBIR,IMPORTE) VALUES (" & c.Split(","c)(0) & ",'EF',0,'C'," & c.Substring(2) & ",50)", False)
             Next
             a3.Conexion.Close()
-            For Each p In {("NexusEmpresa", "1"), ("NexusCadenaConexion", "server=(local);database=A3EMP1")}
-                b.Sql("DELETE FROM TB_CONFIG WHERE PARAMETRO='" & p.Item1 & "'")
-                b.Sql("INSERT INTO TB_CONFIG (PARAMETRO,VALOR,USUARIO,PUESTO,PERFIL) VALUES ('" & p.Item1 & "','" & p.Item2 & "','*','*','*')")
-            Next
-            b.ST.Core.IniciarParametros = True
             b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='T930'")
             b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION) VALUES ('T930','Carnes Sur','A')")
             Dim filas As New List(Of Integer)
