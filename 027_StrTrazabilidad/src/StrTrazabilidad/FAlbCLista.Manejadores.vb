@@ -55,6 +55,37 @@ Partial Friend Class FAlbCLista
         If cod <> "" Then Doc.Elementos.PantallaLista(Me.MdiParent, FElementosLista.tiposRegistros.Recepcion, "PEDIDOCOMPRA=" & cod)
     End Sub
 
+    ' Rows pasted from Excel made elements of the current (open) note, each as the purchase XML
+    ' import (Doc.ImportarArchivoXml) makes one and adds it to the note's line of its article.
+    Private Sub GenerarListaDeElementosDesdeExcelMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarListaDeElementosDesdeExcelMenuItem.Click
+        Dim cod As String = CodPedidoActual()
+        If cod = "" Then Exit Sub
+        If _ST.Core.Empresa.Docs.AlbC.EstaCerrado(cod) Then MsgBox("El pedido " & cod & " ya está cerrado") : Exit Sub
+        Dim proveedor As String = Doc.AlbC.DimeValorCampo(cod, "COD_TERCERO")
+        Dim f As New PelvoTra.FImportarPegado("Elementos del albarán " & cod & " desde Excel", "Articulo,Kg,Cajas,Lote,FechaCad",
+            Function(dt As DataTable, log As List(Of String))
+                Dim n = 0
+                For Each r As DataRow In dt.Rows
+                    Dim kg As String = r(1).ToString
+                    If InStr(kg, _ST.Core.SeparadorDecimal) = 0 Then kg = Replace(kg, ".", _ST.Core.SeparadorDecimal)
+                    Dim L As CalriRia.__Logistica = CalriRia.__Logistica.__NuevaLogistica(_ST.Core, CalriRia.__Core.__Empresa.__ProduccionElementos.tiposOrigen.Compra, r(0).ToString, 0, SL.__DB.__A_Decimal(kg), SL.__DB.__A_Integer(r(2)))
+                    Dim el As New Elemento
+                    el.AsignarDatosBasicos(L, "F", "Recepcion", "Almacen", Now, Now, , _ST.Core.ParametroConfiguracion("XmlPedCUbicaDefecto"), r(3).ToString, , , , , , r(3).ToString)
+                    el.AsignarDatosCompra(Now, proveedor, cod, 0)
+                    el.FechaCaducidad = r(4).ToString
+                    Dim id As String = el.GrabarNuevo()
+                    If id <> "" AndAlso Doc.AlbC.IncrementarLinea(cod, 0, el.Logistica.CodArticulo, el.Logistica.PesoNeto, , el.Logistica.NumBultos, id) Then
+                        log.Add("OK " & r(0).ToString & ": " & id) : n += 1
+                    Else
+                        log.Add("Error en " & r(0).ToString & ": " & If(id = "", "elemento no grabado", "línea no incrementada " & id))
+                    End If
+                Next
+                Return n
+            End Function)
+        f.ShowDialog()
+        RellenaLV()
+    End Sub
+
     Private Sub AnularToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnularToolStripMenuItem.Click
         Dim cod As String = CodPedidoActual()
         If cod = "" Then Exit Sub
