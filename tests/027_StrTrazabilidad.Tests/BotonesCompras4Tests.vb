@@ -41,13 +41,14 @@ Public Class BotonesCompras4Tests
                                                              "H38A" & vbTab & "7.5" & vbTab & "1" & vbTab & "L2" & vbTab & "2026-12-30" & vbCrLf &
                                                              "H38X" & vbTab & "3" & vbTab & "1" & vbTab & "L3" & vbTab & "2026-12-30"
                                                          p.Importar()
-                                                         log = p.LErrores.Items.Cast(Of String).ToArray
+                                                         log = p.LErrores.Items.Cast(Of String).Append(p.LInfo.Text).ToArray
                                                          p.Close()
                                                      End Sub
             Base027.Clic(Base027.Ctl(l, "GenerarListaDeElementosDesdeExcelMenuItem"))
             Assert.True(log IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
-            Assert.Equal(3, log.Length)
-            Assert.StartsWith("Error en H38X", log(2))
+            Assert.Equal(2, log.Length)
+            Assert.StartsWith("Error en H38X", log(0))
+            Assert.Equal("2 importados, 1 errores", log(1))
             Assert.Equal("H38A|12.5|L1|H38P|2026-12-31 ; H38A|7.5|L2|H38P|2026-12-30", b.Valor(
                 "SELECT GROUP_CONCAT(COD_ARTICULO || '|' || (PESO_BRUTO - IFNULL(TARA, 0)) || '|' || LoteOrigen || '|' || PROVEEDOR || '|' || SUBSTR(FECHA_CAD, 1, 10), ' ; ') FROM " &
                 "(SELECT * FROM ELEM_RECEPCION WHERE CodPedidoCompra='H38-1' ORDER BY LoteOrigen)"))

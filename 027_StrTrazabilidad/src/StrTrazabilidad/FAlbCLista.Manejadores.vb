@@ -56,7 +56,8 @@ Partial Friend Class FAlbCLista
     End Sub
 
     ' Rows pasted from Excel made elements of the current (open) note, each as the purchase XML
-    ' import (Doc.ImportarArchivoXml) makes one and adds it to the note's line of its article.
+    ' import (Doc.ImportarArchivoXml) makes one and adds it to the note's line of its article; the
+    ' screen counts those made and lists the rows refused.
     Private Sub GenerarListaDeElementosDesdeExcelMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarListaDeElementosDesdeExcelMenuItem.Click
         Dim cod As String = CodPedidoActual()
         If cod = "" Then Exit Sub
@@ -75,7 +76,7 @@ Partial Friend Class FAlbCLista
                     el.FechaCaducidad = r(4).ToString
                     Dim id As String = el.GrabarNuevo()
                     If id <> "" AndAlso Doc.AlbC.IncrementarLinea(cod, 0, el.Logistica.CodArticulo, el.Logistica.PesoNeto, , el.Logistica.NumBultos, id) Then
-                        log.Add("OK " & r(0).ToString & ": " & id) : n += 1
+                        n += 1
                     Else
                         log.Add("Error en " & r(0).ToString & ": " & If(id = "", "elemento no grabado", "línea no incrementada " & id))
                     End If
