@@ -54,6 +54,12 @@ Public Class BotonesCompras4Tests
                 "(SELECT * FROM ELEM_RECEPCION WHERE CodPedidoCompra='H38-1' ORDER BY LoteOrigen)"))
             ' Both added to the note's line of their article.
             Assert.Equal("1|20.0", b.Valor("SELECT NUM_LINEA || '|' || CAST(KG_REAL AS REAL) FROM " & lin & " WHERE COD_PEDIDO='H38-1'"))
+            ' A closed note is refused before the paste screen opens.
+            b.Sql("UPDATE " & cab & " SET FECHA_CIERRE='" & ej & "-12-02' WHERE COD_PEDIDO='H38-1'")
+            log = Nothing
+            Base027.Clic(Base027.Ctl(l, "GenerarListaDeElementosDesdeExcelMenuItem"))
+            Assert.Null(log)
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("H38-1 ya está cerrado"))
         End Using
     End Sub
 
