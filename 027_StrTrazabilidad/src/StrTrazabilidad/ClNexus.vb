@@ -88,10 +88,9 @@ Namespace StrTrazabilidad
                     For Each g In dt.AsEnumerable.GroupBy(Function(r) r(0).ToString & vbTab & r(4).ToString)
                         Dim filas = g.ToList
                         Try
-                            Dim num = StrNax.AsientoNuevo(CDate(filas(0)(0)), filas(0)(4).ToString, filas.Select(Function(r) r(1).ToString).ToArray,
+                            StrNax.AsientoNuevo(CDate(filas(0)(0)), filas(0)(4).ToString, filas.Select(Function(r) r(1).ToString).ToArray,
                                                           filas.Select(Function(r) SL.__DB.__A_Double(r(2))).ToArray, filas.Select(Function(r) SL.__DB.__A_Double(r(3))).ToArray,
                                                           filas.Select(Function(r) r(4).ToString).ToArray)
-                            log.Add("Asiento " & num & ": " & filas(0)(4).ToString)
                             n += 1
                         Catch ex As Exception
                             log.Add("Error en " & g.Key.Replace(vbTab, " ") & ": " & ex.Message)
