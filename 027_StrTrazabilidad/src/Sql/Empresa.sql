@@ -6273,7 +6273,7 @@ CREATE TABLE D_Corresp_Iva (
 CREATE TABLE D_Listados (
     Codigo varchar(10) NOT NULL,
     Nombre varchar(50),
-    Tipo varchar(10),
+    Tipo varchar(25),
     Usuario varchar(20),
     Perfil varchar(20),
     NuevaPantalla bit,

@@ -596,7 +596,26 @@ Partial Public Class FMain
             Else
                 InformesDefinirMenuItem.Visible = False
             End If
+            ' Listados y tablas: the listings of type StrTrazabilidad, read again at each opening.
+            Dim lst As New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados, Nothing, CalriRia.__Core.__Herramientas.__Listados.Tipos.StrTrazabilidad, InformesListadosMenuItem, Nothing, NorsaNia.__Listados.TiposMenus.ToolStripMenuItem, True)
 
+        Catch ex As Exception
+            Util.MostrarError(ex)
+        End Try
+    End Sub
+
+    ' Reports: those defined in StrInformes with Capitulo = StrTrazabilidad (see Definir).
+    Private Sub InformesReportsMenuItem_Click(sender As Object, e As EventArgs) Handles InformesReportsMenuItem.Click
+        Try
+            _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme("StrTrazabilidad", "", Nothing)
+        Catch ex As Exception
+            Util.MostrarError(ex)
+        End Try
+    End Sub
+
+    Private Sub InformesDashboardMenuItem_Click(sender As Object, e As EventArgs) Handles InformesDashboardMenuItem.Click
+        Try
+            _ST.Core.Utilidades.Dashboards.WinFormDefinicion.Show()
         Catch ex As Exception
             Util.MostrarError(ex)
         End Try
