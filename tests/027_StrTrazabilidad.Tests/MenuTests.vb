@@ -248,7 +248,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub Informes_ListadosReportsYDashboard()
+    Public Sub Informes_ListadosReportsDashboardYEmail()
         Using b As New Base027
             b.Sql("DELETE FROM D_Listados WHERE Codigo IN ('H39L1','H39L2')")
             b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, ISql, Orden) VALUES ('H39L1', 'Terceros H39', 'StrTrazabilidad', 'SELECT COD_TERCERO, NOMBRE FROM TB_TERCEROS', 1)")
@@ -284,6 +284,11 @@ Public Class MenuTests
             ' Dashboard: the list of the dashboards the user may open.
             Base027.Clic(f.InformesDashboardMenuItem)
             Application.OpenForms.OfType(Of ZalsaNia.FMain).Single.Close()
+            ' Email: the report mails (StrMail's jobs).
+            Dim correo As Form = Nothing
+            b.Dialogos.Acciones("FMain") = Sub(m) correo = m
+            Base027.Clic(f.InformesEmailMenuItem)
+            Assert.Equal("StrMail.FMain", correo.GetType.FullName)
         End Using
     End Sub
 

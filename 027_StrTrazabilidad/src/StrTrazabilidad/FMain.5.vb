@@ -517,7 +517,7 @@ Partial Public Class FMain
     End Sub
 #End Region
 
-    Private Sub StrMailMenuItem_Click(sender As Object, e As EventArgs) Handles StrMailMenuItem.Click
+    Private Sub StrMailMenuItem_Click(sender As Object, e As EventArgs) Handles StrMailMenuItem.Click, InformesEmailMenuItem.Click
         Try
             ' The mail manager uses the current core connection, and the mail window opens
             ' modally.
