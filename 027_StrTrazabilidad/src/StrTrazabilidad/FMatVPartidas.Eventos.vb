@@ -93,10 +93,10 @@ Namespace StrTrazabilidad
             FF.ShowDialog()
         End Sub
 
-        ''' <summary>Filtro actual > Exportar a archivo de texto: the lots listed through the export template asked (as the romaneo exports).</summary>
-        Private Sub GenerarArchivoDeTextoMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarArchivoDeTextoMenuItem.Click, ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem.Click
+        ''' <summary>Filtro actual > Exportar a archivo de texto: the lots listed through the export template asked (as the romaneo exports); Selección > Exportar, the lots chosen.</summary>
+        Private Sub GenerarArchivoDeTextoMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarArchivoDeTextoMenuItem.Click, ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem.Click, ExportarSeleccionMenuItem.Click
             Dim formato As String = ""
-            Dim ids = IdsLista().Select(Function(i) CInt(i).ToString).ToArray
+            Dim ids = If(sender Is ExportarSeleccionMenuItem, If(StrT.Datos.Grid.Seleccion(_StrGrid), {}), IdsLista()).Select(Function(i) CInt(i).ToString).ToArray
             If ids.Length > 0 AndAlso SW.Util.StrInputBox("Formato de exportacion:", formato, False, False, "", False, False, False, False) Then
                 Call New StrGeneradorArchivos.ClGeneradorArchivos().EjecutarPlantilla(_Sesion.Db, formato, "C.Id IN (" & String.Join(",", ids) & ")")
             End If

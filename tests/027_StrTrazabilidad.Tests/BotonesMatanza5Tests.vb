@@ -1,0 +1,142 @@
+Imports System.Windows.Forms
+Imports DevExpress.XtraGrid.Views.Grid
+Imports Xunit
+
+' Issue 32 (helper h39c): the lots list's Selección › Exportar; the romaneo's Selección ›
+' Exportar, Comprobar pesos and Borrar (Actual and Selección).
+Public Class BotonesMatanza5Tests
+
+    ' A lot of farmer tercero in slaughter today, guide GUIA-tercero; its animals of article V39
+    ' (limits 100-250 kg) as "crotal|gross|tare", in slaughter order.
+    Private Shared Function Lote(b As Base027, tercero As String, ParamArray animales() As String) As String
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & tercero & "'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('" & tercero & "', 'Ganadero " & tercero & "', 'A')")
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='V39'")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, PESO_MIN, PESO_MAX) VALUES ('V39', 'Canal 39', 100, 250)")
+        b.Sql("DELETE FROM MV_PartidasLin WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero='" & tercero & "')")
+        b.Sql("DELETE FROM MV_Partidas WHERE CodTercero='" & tercero & "'")
+        b.Sql("INSERT INTO MV_Partidas (Empresa, Delegacion, Fecha, CodTercero, Estado, Guia) VALUES ('EMP1', '01', '" & Today.ToString("yyyy-MM-dd") & "', '" & tercero & "', 'D', 'GUIA-" & tercero & "')")
+        Dim id = b.Valor("SELECT MAX(Id) FROM MV_Partidas WHERE CodTercero='" & tercero & "'")
+        Dim orden = CInt("0" & b.Valor("SELECT MAX(OrdenMatanza) FROM MV_PartidasLin"))
+        For i = 0 To animales.Length - 1
+            Dim a = animales(i).Split("|"c)
+            b.Sql("INSERT INTO MV_PartidasLin (Id, Linea, Crotal, CodArticulo, PesoBruto, Tara, PorcOreo, OrdenMatanza, FechaMatanza, FechaClasificacion) VALUES (" &
+                  id & ", " & i + 1 & ", '" & a(0) & "', 'V39', " & a(1) & ", " & a(2) & ", 0, " & orden + i + 1 & ", '" & Today.ToString("yyyy-MM-dd") & "', '" & Today.ToString("yyyy-MM-dd") & "')")
+        Next
+        Return id
+    End Function
+
+    ' An export template writing one field of each row to a new temporary file, whose path it returns.
+    Private Shared Function Plantilla(b As Base027, codigo As String, tabla As String, campo As String) As String
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "mv39-" & Guid.NewGuid.ToString("N") & ".txt")
+        For Each t In {"ZE_EXPORT_CAB", "ZE_EXPORT_SECC", "ZE_EXPORT_OBJ"}
+            b.Sql("DELETE FROM " & t & " WHERE CODIGO='" & codigo & "'")
+        Next
+        b.Sql("INSERT INTO ZE_EXPORT_CAB (CODIGO, NOMBRE, ARCHIVO, REEMPLAZAR) VALUES ('" & codigo & "', 'Prueba 39', '" & archivo & "', '1')")
+        b.Sql("INSERT INTO ZE_EXPORT_SECC (CODIGO, SECCION, ORDEN, NOMBRE, TIPO, SALTO_LINEA, CAMPOS1, TABLAS, ORDENACION, TIPO_DATOS, SEPARADOR_CAMPOS) VALUES ('" & codigo & "', 1, 1, 'L', 'N', '1', '" & campo & "', '" & tabla & "', '" & campo & "', 'L', ';')")
+        b.Sql("INSERT INTO ZE_EXPORT_OBJ (CODIGO, SECCION, OBJETO, ORDEN, TIPO, VALOR) VALUES ('" & codigo & "', 1, 1, 1, 'C', '" & campo.Split("."c).Last & "')")
+        Return archivo
+    End Function
+
+    Private Shared Function Vista(f As Form) As GridView
+        Return DirectCast(DirectCast(Base027.Ctl(f, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView, GridView)
+    End Function
+
+    Private Shared Sub Elegir(f As Form, ParamArray filas() As Integer)
+        Dim v = Vista(f)
+        v.ClearSelection()
+        For Each i In filas
+            v.SelectRow(i)
+        Next
+    End Sub
+
+    ' Lots list: Selección › Exportar writes only the chosen lot through the template asked.
+    <Fact>
+    Public Sub Partidas_ExportarSeleccion()
+        Using b As New Base027
+            Lote(b, "H39A", "ES390000001|200|10")
+            Lote(b, "H39B", "ES390000002|200|10")
+            Dim archivo = Plantilla(b, "MV39P", "MV_Partidas C", "C.Guia")
+            b.Dialogos.Acciones("FMatVPartidas") =
+                Sub(lista)
+                    Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
+                    Dim v = Vista(lista)
+                    Elegir(lista, Enumerable.Range(0, v.RowCount).First(Function(i) CStr(v.GetRowCellValue(i, "CodTercero")) = "H39B"))
+                    Responder(b, "MV39P")
+                    Base027.Clic(Base027.Ctl(lista, "ExportarSeleccionMenuItem"))
+                    lista.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
+            Dim texto = If(IO.File.Exists(archivo), IO.File.ReadAllText(archivo).Trim, "(sin archivo)")
+            IO.File.Delete(archivo)
+            Assert.True(texto = "GUIA-H39B", texto & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' Romaneo: Selección › Exportar writes only the chosen carcasses through the template asked.
+    <Fact>
+    Public Sub Romaneo_ExportarSeleccion()
+        Using b As New Base027
+            Dim id = Lote(b, "H39C", "ES390000011|200|10", "ES390000012|200|10", "ES390000013|200|10")
+            Dim archivo = Plantilla(b, "MV39R", "MV_Partidas C JOIN MV_PartidasLin L ON L.Id=C.Id", "L.Crotal")
+            b.Dialogos.Acciones("FMatVRomaneo") =
+                Sub(r)
+                    Elegir(r, 0, 2)
+                    Responder(b, "MV39R")
+                    Base027.Clic(Base027.Ctl(r, "ExportarSeleccionMenuItem"))
+                    r.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
+            Dim texto = If(IO.File.Exists(archivo), IO.File.ReadAllText(archivo).Trim.Replace(vbCrLf, ",").Replace(vbLf, ","), "(sin archivo)")
+            IO.File.Delete(archivo)
+            Assert.True(texto = "ES390000011,ES390000013", texto & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' Romaneo: Comprobar pesos lists the chosen carcasses whose net is outside their article's limits.
+    <Fact>
+    Public Sub Romaneo_ComprobarPesos()
+        Using b As New Base027
+            Dim id = Lote(b, "H39D", "ES390000021|300|10", "ES390000022|200|10", "ES390000023|80|10")
+            Dim lista As String = ""
+            b.Dialogos.Acciones("FMatVRomaneo") =
+                Sub(r)
+                    Elegir(r, 0, 1, 2)
+                    b.Dialogos.Acciones("FListaMensajes") = Sub(w)
+                                                                lista = DirectCast(w, SW.FListaMensajes).TextoLineas().Trim
+                                                                w.Close()
+                                                            End Sub
+                    Base027.Clic(Base027.Ctl(r, "ComprobarPesosToolStripMenuItem"))
+                    r.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
+            Assert.True(lista.Contains("ES390000021") AndAlso lista.Contains("ES390000023") AndAlso Not lista.Contains("ES390000022"), lista & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' Romaneo: Actual › Borrar deletes the carcass in focus, Selección › Borrar the chosen ones; the
+    ' lot's count of animals follows.
+    <Fact>
+    Public Sub Romaneo_BorrarActualYSeleccion()
+        Using b As New Base027
+            Dim id = Lote(b, "H39E", "ES390000031|200|10", "ES390000032|200|10", "ES390000033|200|10", "ES390000034|200|10")
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Dim hechos As New List(Of String)
+            b.Dialogos.Acciones("FMatVRomaneo") =
+                Sub(r)
+                    Vista(r).FocusedRowHandle = 0
+                    Base027.Clic(Base027.Ctl(r, "BorrarToolStripMenuItem"))
+                    hechos.Add(b.Valor("SELECT GROUP_CONCAT(Linea) FROM (SELECT Linea FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)"))
+                    Elegir(r, 0, 2)
+                    Base027.Clic(Base027.Ctl(r, "BorrarSeleccionMenuItem"))
+                    hechos.Add(b.Valor("SELECT GROUP_CONCAT(Linea) FROM (SELECT Linea FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)"))
+                    hechos.Add(Vista(r).RowCount.ToString)
+                    r.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
+            Assert.True({"2,3,4", "3", "1"}.SequenceEqual(hechos), String.Join(" / ", hechos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("1", b.Valor("SELECT N_Animales FROM MV_Partidas WHERE Id=" & id))
+        End Using
+    End Sub
+
+End Class
