@@ -3,7 +3,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports Xunit
 
 ' Issue 32 (helper h39c): the lots list's Selección › Exportar; the romaneo's Selección ›
-' Exportar, Comprobar pesos and Borrar (Actual and Selección).
+' Exportar, Comprobar pesos and Borrar (Actual and Selección); the animal's card's age in days.
 Public Class BotonesMatanza5Tests
 
     ' A lot of farmer tercero in slaughter today, guide GUIA-tercero; its animals of article V39
@@ -136,6 +136,23 @@ Public Class BotonesMatanza5Tests
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
             Assert.True({"2,3,4", "3", "1"}.SequenceEqual(hechos), String.Join(" / ", hechos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("1", b.Valor("SELECT N_Animales FROM MV_Partidas WHERE Id=" & id))
+        End Using
+    End Sub
+
+    ' The animal's card: its age in days beside its age in months (the "días" label was never filled).
+    <Fact>
+    Public Sub FichaAnimal_EdadEnDias()
+        Using b As New Base027
+            Dim id = Lote(b, "H39F", "ES390000041|200|10")
+            Dim nacido = Today.AddDays(-400)
+            b.Sql("UPDATE MV_PartidasLin SET FechaNacimiento='" & nacido.ToString("yyyy-MM-dd") & "' WHERE Id=" & id)
+            Dim edad As String = ""
+            b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(l)
+                                                           edad = Base027.Ctl(l, "LMeses").Text & "|" & Base027.Ctl(l, "LDias").Text
+                                                           l.Close()
+                                                       End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
+            Assert.EndsWith("|400 días", edad)
         End Using
     End Sub
 

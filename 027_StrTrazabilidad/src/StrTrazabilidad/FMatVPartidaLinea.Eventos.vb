@@ -55,10 +55,11 @@ Namespace StrTrazabilidad
             LCodTerceroUltimaExpl.Text = ""
         End Sub
 
-        ''' <summary>The animal's age in months today, from its birth date.</summary>
+        ''' <summary>The animal's age in months and in days today, from its birth date.</summary>
         Private Sub TFechaNacimiento_TextChanged(sender As Object, e As EventArgs) Handles TFechaNacimiento.TextChanged
             Dim dias, meses As Integer
             LMeses.Text = If(IsDate(TFechaNacimiento.Text) AndAlso StrT.Doc.MatV.Edad(CDate(TFechaNacimiento.Text), Today, dias, meses), meses & " meses", "")
+            LDias.Text = If(LMeses.Text <> "", dias & " días", "")
         End Sub
 
         ''' <summary>The age class of the animal's age, sex and country of birth, as the grading picks it (Edad.DimeLinea).</summary>
