@@ -73,26 +73,6 @@ Public Class BotonesMatanza5Tests
         End Using
     End Sub
 
-    ' Romaneo: Selección › Exportar writes only the chosen carcasses through the template asked.
-    <Fact>
-    Public Sub Romaneo_ExportarSeleccion()
-        Using b As New Base027
-            Dim id = Lote(b, "H39C", "ES390000011|200|10", "ES390000012|200|10", "ES390000013|200|10")
-            Dim archivo = Plantilla(b, "MV39R", "MV_Partidas C JOIN MV_PartidasLin L ON L.Id=C.Id", "L.Crotal")
-            b.Dialogos.Acciones("FMatVRomaneo") =
-                Sub(r)
-                    Elegir(r, 0, 2)
-                    Responder(b, "MV39R")
-                    Base027.Clic(Base027.Ctl(r, "ExportarSeleccionMenuItem"))
-                    r.Close()
-                End Sub
-            StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
-            Dim texto = If(IO.File.Exists(archivo), IO.File.ReadAllText(archivo).Trim.Replace(vbCrLf, ",").Replace(vbLf, ","), "(sin archivo)")
-            IO.File.Delete(archivo)
-            Assert.True(texto = "ES390000011,ES390000013", texto & " // " & String.Join(" / ", b.Dialogos.Vistos))
-        End Using
-    End Sub
-
     ' Romaneo: Comprobar pesos lists the chosen carcasses whose net is outside their article's limits.
     <Fact>
     Public Sub Romaneo_ComprobarPesos()

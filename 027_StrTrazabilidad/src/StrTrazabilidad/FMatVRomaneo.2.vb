@@ -68,10 +68,8 @@ Partial Public Class FMatVRomaneo
 
     End Sub
 
-    Private Sub ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem.Click, ExportarSeleccionMenuItem.Click
+    Private Sub ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem.Click
         Try
-            Dim filtro As String = If(sender Is ExportarSeleccionMenuItem, FiltroSeleccion(), DimeFiltro())
-            If filtro Is Nothing Then Exit Sub
             Dim formato As String = ModGlobal._ST.Core.ParametroConfiguracion("MatVFmtRmExportacion")
             If StrInputBox("Formato de exportacion:", formato, False, False, "", False, False, False, False) Then
 
@@ -80,7 +78,7 @@ Partial Public Class FMatVRomaneo
                 Dim RutaArchivoListados As String = ""
                 Dim ImprimeIni As String = ""
                 Dim PLImp As String = ""
-                GA.EjecutarPlantilla(_Sesion.Db, formato, filtro, False, RutaArchivoListados, ImprimeIni, PLImp, "")
+                GA.EjecutarPlantilla(_Sesion.Db, formato, DimeFiltro, False, RutaArchivoListados, ImprimeIni, PLImp, "")
 
             End If
         Catch ex As Exception

@@ -2,7 +2,7 @@ Namespace StrTrazabilidad
 
     ' What the first commit's FMatVRomaneo joins to nothing: marking the chosen carcasses fit or
     ' unfit (APTA / NO APTA, the analysis result), a field of the choice, and editing records;
-    ' deleting carcasses, checking their weights and exporting the chosen ones.
+    ' deleting carcasses and checking their weights.
     Partial Public Class FMatVRomaneo
 
         ''' <summary>The analysis result of the chosen carcasses: A (APTA), N (NO APTA), or the value asked.</summary>
@@ -58,13 +58,6 @@ Namespace StrTrazabilidad
             la.NuevoArray(Fuera.ToArray)
             la.ShowDialog()
         End Sub
-
-        ''' <summary>The condition of the chosen carcasses (Nothing when none is chosen), for Selección > Exportar.</summary>
-        Private Function FiltroSeleccion() As String
-            Dim Tb As DataTable = Seleccion()
-            If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then Return Nothing
-            Return "(" & String.Join(" OR ", Tb.Rows.Cast(Of DataRow).Select(Function(r) "(L.Id=" & CInt(r("Id")) & " AND L.Linea=" & CInt(r("Linea")) & ")")) & ")"
-        End Function
 
     End Class
 
