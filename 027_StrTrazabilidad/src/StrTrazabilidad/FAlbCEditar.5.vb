@@ -220,10 +220,10 @@ Partial Friend Class FAlbCEditar
 
                 If Not _EstaCerrado Then
                     If _ST.Core.ParametroConfiguracion("PedCPregImprimir").A_Boolean Then
-                        If MsgBox("¿Imprimo PEDIDO?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then StrT.Doc.AlbC.ImprimePedido(_CodigoPedido, Nothing, False, False, Nothing)
+                        If MsgBox("¿Imprimo PEDIDO?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then StrT.Doc.AlbC.ImprimePedido(_CodigoPedido, _Conf, False, False, Nothing)
                     End If
                     If _ST.Core.ParametroConfiguracion("PedCPregImprimirOC").A_Boolean Then
-                        If MsgBox("¿Imprimo ORDEN DE COMPRA?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then StrT.Doc.AlbC.ImprimeOrdenCompra(_CodigoPedido, Nothing, False, False, Nothing)
+                        If MsgBox("¿Imprimo ORDEN DE COMPRA?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then StrT.Doc.AlbC.ImprimeOrdenCompra(_CodigoPedido, _Conf, False, False, Nothing)
                     End If
                 End If
 
@@ -259,16 +259,22 @@ Partial Friend Class FAlbCEditar
     End Sub
 
     Private Sub ImprimirPedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirPedidoToolStripMenuItem.Click
-        If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimePedido(_CodigoPedido, Nothing, False, False, Nothing)
+        If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimePedido(_CodigoPedido, _Conf, False, False, Nothing)
     End Sub
     Private Sub ImprimirDocumentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirDocumentoToolStripMenuItem.Click
-        If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimeOrdenCompra(_CodigoPedido, Nothing, False, False, Nothing)
+        If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimeOrdenCompra(_CodigoPedido, _Conf, False, False, Nothing)
     End Sub
     Private Sub ImprimirAlbaránToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirAlbaránToolStripMenuItem.Click
-        If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimeAlbaran(_CodigoPedido, Nothing, False, False, Nothing)
+        If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimeAlbaran(_CodigoPedido, _Conf, False, False, Nothing)
     End Sub
     Private Sub ImprimirPesadasMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirPesadasMenuItem.Click
-        If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimeListaPesadas(_CodigoPedido, Nothing, False, False, Nothing)
+        If _CodigoPedido <> "" Then StrT.Doc.AlbC.ImprimeListaPesadas(_CodigoPedido, _Conf, False, False, Nothing)
+    End Sub
+
+    ''' <summary>Imprimir › Configuración de impresora: the printer this document's prints go to (until then, their format's).</summary>
+    Private _Conf As DrameZa.ControlImpresion.ConfiguracionImpresion
+    Private Sub ConfiguraciónDeImpresoraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConfiguraciónDeImpresoraToolStripMenuItem.Click
+        If SW.Impresora.Mostrar(_PSetting) = DialogResult.OK Then _Conf.Impresora = _PSetting.PrinterName
     End Sub
 
     Private Sub TSB_Imprimir_ButtonClick(sender As Object, e As EventArgs) Handles TSB_Imprimir.ButtonClick
@@ -276,9 +282,9 @@ Partial Friend Class FAlbCEditar
             If _CodigoPedido <> "" Then
                 ' A closed document prints as a delivery note, an open one as an order.
                 If _EstaCerrado Then
-                    StrT.Doc.AlbC.ImprimeAlbaran(_CodigoPedido, Nothing, False, False, Nothing)
+                    StrT.Doc.AlbC.ImprimeAlbaran(_CodigoPedido, _Conf, False, False, Nothing)
                 Else
-                    StrT.Doc.AlbC.ImprimePedido(_CodigoPedido, Nothing, False, False, Nothing)
+                    StrT.Doc.AlbC.ImprimePedido(_CodigoPedido, _Conf, False, False, Nothing)
                 End If
             End If
 

@@ -64,7 +64,26 @@ Namespace StrTrazabilidad
         End Sub
 
         Private Sub ImprimirDoc_Click(sender As Object, e As EventArgs) Handles TSB_ImprimirDoc.Click, ImprimirDocumentoMenuItem.Click, TSB_VistaPrevia.Click
-            StrT.Doc.Depo.ImprimeAlbaranDepo(CodDepoActual, "", False, sender Is TSB_VistaPrevia)
+            StrT.Doc.Depo.ImprimeAlbaranDepo(CodDepoActual, "", False, sender Is TSB_VistaPrevia, _Impresora)
+        End Sub
+
+        ''' <summary>Lista › Configurar impresora: the printer the documents print on (until then, their format's).</summary>
+        Private _Impresora As String = ""
+        Private Sub Impresora_Click(sender As Object, e As EventArgs) Handles ImpresoraMenuItem.Click
+            Dim p As New Drawing.Printing.PrinterSettings
+            If SW.Impresora.Mostrar(p) = DialogResult.OK Then _Impresora = p.PrinterName
+        End Sub
+
+        ''' <summary>Informes › Informes Str: the report chosen, on the current document (alias C, as its print).</summary>
+        Private Sub InformesStr_Click(sender As Object, e As EventArgs) Handles InformesStrMenuItem.Click
+            If CodDepoActual <> "" Then _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme("", "C.COD_DEPO=" & _Sesion.Db.SQL.PonComillas(CodDepoActual))
+        End Sub
+
+        ''' <summary>Actual › Editar registros: the current document's header, lines or elements in the record editor.</summary>
+        Private Sub EditarRegistros_Click(sender As Object, e As EventArgs) Handles EditarRegistrosCabeceraMenuItem.Click, EditarRegistrosLineasMenuItem.Click, EditarRegistrosDetalleMenuItem.Click
+            If CodDepoActual = "" Then Return
+            StrT.Doc.Depo.WinPantallaEditarRegistros(If(sender Is EditarRegistrosCabeceraMenuItem, StrT.Doc.tiposRegistros.Cabecera, If(sender Is EditarRegistrosLineasMenuItem, StrT.Doc.tiposRegistros.Lineas, StrT.Doc.tiposRegistros.Detalle)), CodDepoActual)
+            RehacerLista()
         End Sub
 
         Private Sub VerPesadas_Click(sender As Object, e As EventArgs) Handles VerPesadasToolStripMenuItem.Click

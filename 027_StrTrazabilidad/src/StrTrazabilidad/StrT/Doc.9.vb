@@ -390,7 +390,7 @@ Namespace StrTrazabilidad.StrT
 			''' when nothing was printed. NoDarMensajeSiFalla hides only the two messages below, not
 			''' MostrarError.
 			''' </summary>
-			Public Shared Function ImprimeAlbaranDepo(ByVal CodDepo As String, Optional ByVal Formato As String = "", Optional ByVal NoDarMensajeSiFalla As Boolean = False, Optional ByVal vistaPrevia As Boolean = False) As Boolean
+			Public Shared Function ImprimeAlbaranDepo(ByVal CodDepo As String, Optional ByVal Formato As String = "", Optional ByVal NoDarMensajeSiFalla As Boolean = False, Optional ByVal vistaPrevia As Boolean = False, Optional ByVal Impresora As String = "") As Boolean
 				Try
 					If Formato = "" Then
 						Dim Config As String = DimeTipoDoc(CodDepo)
@@ -404,7 +404,7 @@ Namespace StrTrazabilidad.StrT
 						If CodDepo <> "" Then
 							' The filter names alias C, so the report must expose the deposit
 							' header as C.
-							_ST.Core.Herramientas.StrInformes.ImprimirInforme(Formato, "C.COD_DEPO=" & _Sesion.Db.SQL.PonComillas(CodDepo), vistaPrevia)
+							_ST.Core.Herramientas.StrInformes.ImprimirInforme(Formato, "C.COD_DEPO=" & _Sesion.Db.SQL.PonComillas(CodDepo), vistaPrevia, , Impresora)
 						Else
 							If Not NoDarMensajeSiFalla Then MsgBox("¿CÓDIGO?")
 						End If
