@@ -131,13 +131,14 @@ Public Class Base027
     End Function
 
     ' The jobs the default printer (CUPS-PDF "PDF") has completed, once none is left pending (a
-    ' job of an earlier step still printing is counted before, not after).
+    ' job of an earlier step still printing is counted before, not after): the number of the last
+    ' one, as CUPS keeps only the last 500 in its history.
     Public Shared Function Trabajos() As Integer
         For i = 1 To 100
             If Lpstat("-o") = "" Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Return Lpstat("-W completed -o").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        Return Lpstat("-W completed -o").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) CInt(Val(l.Split(" "c)(0).Split("-"c).Last()))).DefaultIfEmpty(0).Max()
     End Function
 
     Private Shared Function Lpstat(argumentos As String) As String
