@@ -30,10 +30,10 @@ Public Class BotonesVarios5Tests
 
     ' Deposit entry H39-D1 (one line, one element) in FMain's list of deposit documents: Actual ›
     ' Editar registros › Cabecera saves the state typed, Líneas and Detalle show its line and its
-    ' element; Informes › Informes Str prints the report chosen on it; Lista › Configurar impresora
+    ' element; Lista › Configurar impresora
     ' keeps the printer accepted, which Imprimir documento then prints on.
     <Fact>
-    Public Sub Depositos_EditarRegistros_InformesStr_Impresora()
+    Public Sub Depositos_EditarRegistros_Impresora()
         Using b As New Base027
             b.Sql("DELETE FROM TB_DEPO_CAB WHERE COD_DEPO='H39-D1'")
             b.Sql("DELETE FROM TB_DEPO_LIN WHERE COD_DEPO='H39-D1'")
@@ -67,16 +67,6 @@ Public Class BotonesVarios5Tests
             Next
             Assert.True("grabado=True|Líneas de depósito=1:1|Detalle de depósito=1:H39E1" = String.Join("|", vistos), String.Join("|", vistos) & " / " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("H39", b.Valor("SELECT Estado FROM TB_DEPO_CAB WHERE COD_DEPO='H39-D1'"))
-            ' Informes Str: the report picked in the chooser, printed on this document.
-            b.Dialogos.Acciones("FSeleccionaInforme") = Sub(s)
-                                                            Dim g = DirectCast(Base027.Ctl(s, "Grid"), DataGridView)
-                                                            Dim r = g.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells("INFORME").Value.ToString = "H39DP")
-                                                            g.ClearSelection()
-                                                            g.CurrentCell = r.Cells(0)
-                                                            r.Selected = True
-                                                            Base027.Clic(Base027.Ctl(s, "BAceptar"))
-                                                        End Sub
-            Assert.Equal("", Imprime(b, Base027.Ctl(l, "InformesStrMenuItem")))
             ' Configurar impresora: the print dialog accepted keeps its printer for the documents.
             b.Dialogos.Acciones("DialogForm") = Sub(w) w.AcceptButton.PerformClick()
             Base027.Clic(Base027.Ctl(l, "ImpresoraMenuItem"))

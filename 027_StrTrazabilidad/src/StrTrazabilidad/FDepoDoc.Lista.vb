@@ -74,11 +74,6 @@ Namespace StrTrazabilidad
             If SW.Impresora.Mostrar(p) = DialogResult.OK Then _Impresora = p.PrinterName
         End Sub
 
-        ''' <summary>Informes › Informes Str: the report chosen, on the current document (alias C, as its print).</summary>
-        Private Sub InformesStr_Click(sender As Object, e As EventArgs) Handles InformesStrMenuItem.Click
-            If CodDepoActual <> "" Then _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme("", "C.COD_DEPO=" & _Sesion.Db.SQL.PonComillas(CodDepoActual))
-        End Sub
-
         ''' <summary>Actual › Editar registros: the current document's header, lines or elements in the record editor.</summary>
         Private Sub EditarRegistros_Click(sender As Object, e As EventArgs) Handles EditarRegistrosCabeceraMenuItem.Click, EditarRegistrosLineasMenuItem.Click, EditarRegistrosDetalleMenuItem.Click
             If CodDepoActual = "" Then Return
