@@ -128,6 +128,30 @@ Partial Public Class FAlbVLista
         End Try
     End Sub
 
+    ' The elements of the selected notes requested from the MECALUX warehouse, each as the elements
+    ' list's "Generar archivo de expedición MECALUX" does (FElementosLista.6.vb): template
+    ' MecaluxSolicitarElem, then location UbicaSalidaMecalux.
+    Private Sub ExportarASGAMecaluxMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarASGAMecaluxMenuItem.Click
+        Try
+            If _StrGrid.GridV.SelectedRowsCount = 0 Then MsgBox("NO HAY NINGUN PEDIDO SELECCIONADO") : Exit Sub
+            Dim Plantilla As String = _St.Core.ParametroConfiguracion("MecaluxSolicitarElem")
+            Dim Asignados As Integer
+            For Each CodPedido As String In Datos.Grid.Seleccion(_StrGrid)
+                For Each r As DataRow In _Sesion.Db.DataTable("SELECT ID FROM " & _St.Core.Empresa.ProduccionElementos.Tabla & " WHERE COD_PEDIDO_VENTA=" & _Sesion.Db.SQL.PonComillas(CodPedido)).Rows
+                    If _St.Core.Empresa.Almacen.Mecalux.Solicitar(r(0).ToString, Plantilla, LInfo) Then
+                        Asignados += 1
+                        Dim Ubicacion As String = _St.Core.ParametroConfiguracion("UbicaSalidaMecalux")
+                        _St.Core.Empresa.ProduccionElementos.CambiarUbicacion(r(0).ToString, If(Ubicacion = "", "MECA_EXP", Ubicacion), False, "")
+                        SL.Sistema.Pausa(5000)
+                    End If
+                Next
+            Next
+            MsgBox(Asignados & " elementos asignados")
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
     Private Sub ObservacionesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ObservacionesToolStripMenuItem.Click
         _St.Core.Empresa.EDI.RecAdvObs.WinPantallaMaestro(Me.ParentForm, "")
     End Sub
