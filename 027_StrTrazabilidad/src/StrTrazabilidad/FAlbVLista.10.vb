@@ -137,7 +137,7 @@ Partial Public Class FAlbVLista
             Dim Plantilla As String = _St.Core.ParametroConfiguracion("MecaluxSolicitarElem")
             Dim Asignados As Integer
             For Each CodPedido As String In Datos.Grid.Seleccion(_StrGrid)
-                For Each r As DataRow In _Sesion.Db.DataTable("SELECT ID FROM " & _St.Core.Empresa.ProduccionElementos.Tabla & " WHERE COD_PEDIDO_VENTA=" & _Sesion.Db.SQL.PonComillas(CodPedido)).Rows
+                For Each r As DataRow In ConsultaDT(_Sesion.Db, "SELECT ID FROM " & _St.Core.Empresa.ProduccionElementos.Tabla & " WHERE COD_PEDIDO_VENTA=@p0", CodPedido).Rows
                     If _St.Core.Empresa.Almacen.Mecalux.Solicitar(r(0).ToString, Plantilla, LInfo) Then
                         Asignados += 1
                         Dim Ubicacion As String = _St.Core.ParametroConfiguracion("UbicaSalidaMecalux")
