@@ -61,7 +61,7 @@ Public Class BotonesMatanza5Tests
                 Sub(lista)
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Dim v = Vista(lista)
-                    Elegir(lista, Enumerable.Range(0, v.RowCount).First(Function(i) CStr(v.GetRowCellValue(i, "CodTercero")) = "H39B"))
+                    Elegir(lista, Enumerable.Range(0, v.RowCount).First(Function(i) Convert.ToString(v.GetRowCellValue(i, "CodTercero")) = "H39B"))
                     Responder(b, "MV39P")
                     Base027.Clic(Base027.Ctl(lista, "ExportarSeleccionMenuItem"))
                     lista.Close()

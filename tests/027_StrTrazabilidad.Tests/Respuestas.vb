@@ -171,4 +171,15 @@ Public Module Respuestas
         Return l
     End Function
 
+    ' A report of one section on a table (alias C) showing one field.
+    Public Sub Informe(b As Base027, codigo As String, tabla As String, campo As String)
+        Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
+        For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
+            b.Sql("DELETE FROM " & t & " WHERE INFORME='" & codigo & "'")
+        Next
+        b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO, N_COPIAS, X_INI, Y_INI, COEF_X, COEF_Y, MOTOR) VALUES ('" & codigo & "', 'Informe " & codigo & "', 'Varios', 1, 0, 0, 1, 1, 'DX')")
+        b.Sql("INSERT INTO ZI_SECCIONES (INFORME, SECCION, NOMBRE, ORDEN_SECCION, PAGINAS, LINEAS, SALTO_LINEA, Y_INI, CAMPOS, TABLAS, ORDEN, LIN_SALTA_PAG) VALUES ('" & codigo & "', 1, 'Cabecera', 1, 'N', 1, 0.6, 1, 'C." & campo & "', '" & tabla & " C', 'C." & campo & "', 1)")
+        b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('" & codigo & "', 1, 1, 1, 'C', '" & campo & "', 1, 0, 0, 0)")
+    End Sub
+
 End Module

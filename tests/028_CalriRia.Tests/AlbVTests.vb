@@ -73,12 +73,13 @@ Public Class AlbVTests
         End Using
     End Sub
 
-    ' The jobs the default printer has completed.
+    ' The jobs the default printer has completed: the number of the last one, as CUPS keeps only the
+    ' last 500 in its history.
     Private Shared Function Trabajos() As Integer
         Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim s = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
-        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        Return s.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) CInt(Val(l.Split(" "c)(0).Split("-"c).Last()))).DefaultIfEmpty(0).Max()
     End Function
 
     ' Types a value in a cell of the lines as the user does: enters the cell, types, moves on.
