@@ -81,8 +81,7 @@ Namespace StrTrazabilidad
             If LV.SelectedItems.Count = 0 OrElse Not _ST.Core.Permisos.TienePermisos("Matanza_V_Partidas", True) Then Return
             Dim linea As Integer = CInt(LV.SelectedItems(0).Text)
             If MsgBox("¿Desea borrar el animal " & linea & " de la partida?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return
-            EjecutarParam(_Sesion.Db, "DELETE FROM MV_Incidencias WHERE Id=@p0 AND Linea=@p1", z_Id, linea)
-            EjecutarParam(_Sesion.Db, "DELETE FROM MV_PartidasLin WHERE Id=@p0 AND Linea=@p1", z_Id, linea)
+            StrT.Doc.MatV.Partidas.BorrarLinea(z_Id, linea)
             StrT.Doc.MatV.Partidas.ColocarPesos(z_Id)
             StrT.Doc.MatV.Partidas.ListaElementos(z_Id, LV)
         End Sub

@@ -35,8 +35,7 @@ Namespace StrTrazabilidad
             If Filas Is Nothing OrElse Filas.Count = 0 OrElse Not _ST.Core.Permisos.TienePermisos("Matanza_V_Partidas", True) Then Return
             If MsgBox("¿Desea borrar " & Filas.Count & " animal(es) de su partida?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return
             For Each r In Filas
-                EjecutarParam(_Sesion.Db, "DELETE FROM MV_Incidencias WHERE Id=@p0 AND Linea=@p1", CInt(r("Id")), CInt(r("Linea")))
-                EjecutarParam(_Sesion.Db, "DELETE FROM MV_PartidasLin WHERE Id=@p0 AND Linea=@p1", CInt(r("Id")), CInt(r("Linea")))
+                StrT.Doc.MatV.Partidas.BorrarLinea(CInt(r("Id")), CInt(r("Linea")))
             Next
             For Each Id In Filas.Select(Function(r) CInt(r("Id"))).Distinct
                 StrT.Doc.MatV.Partidas.ColocarPesos(Id)

@@ -198,6 +198,12 @@ Partial Public Class Doc
                 End Try
             End Function
 
+            ''' <summary>An animal taken out of its lot with its incidences (the lot's totals: ColocarPesos).</summary>
+            Public Shared Sub BorrarLinea(Id As Integer, Linea As Integer)
+                EjecutarParam(_Sesion.Db, "DELETE FROM MV_Incidencias WHERE Id=@p0 AND Linea=@p1", Id, Linea)
+                EjecutarParam(_Sesion.Db, "DELETE FROM MV_PartidasLin WHERE Id=@p0 AND Linea=@p1", Id, Linea)
+            End Sub
+
             Public Shared Function ColocarPesos(Id As Integer, Optional Linea As Integer = 0) As Boolean
                 Try
                     Dim Sql As String
