@@ -164,6 +164,30 @@ Public Class EnlacesMatanzaTests
         End Using
     End Sub
 
+    ' Despiece's "Trazabilidad por animal" option shows the two buttons of that mode (grouping in
+    ' boxes, assigning weight), which open their screens; cleared, it hides them.
+    <Fact>
+    Public Sub Operaciones_TrazabilidadPorAnimalMuestraSusBotones()
+        Using b As New Base027
+            Dim vistas As New List(Of String)
+            b.Dialogos.Acciones("FOpAsignaPeso") = Sub(x)
+                                                       vistas.Add(x.GetType().Name)
+                                                       x.Close()
+                                                   End Sub
+            Dim op = DirectCast(b.Mostrar(New StrTrazabilidad.FrmOperaciones(b.ST.Core)), StrTrazabilidad.FrmOperaciones)
+            op.XtraTabC.SelectedTabPage = op.XtraTabPageDespiece
+            op.ChDesPZ.Checked = True
+            op.ChDesTrazaPorAnimal.Checked = False
+            Assert.False(op.BDespieceAsignarPeso.Visible)
+            op.ChDesTrazaPorAnimal.Checked = True
+            Assert.True(op.BDespieceAsignarPeso.Visible)
+            Base027.Clic(op.BDespieceAsignarPeso)
+            Base027.Pausa()
+            op.Close()
+            Assert.Equal({"FOpAsignaPeso"}, vistas)
+        End Using
+    End Sub
+
     ' A new pallet's gross weight: a click on the "Nº cajas" title asks the number of boxes and
     ' puts their tare (the runtime join of __ControlTaras).
     <Fact>

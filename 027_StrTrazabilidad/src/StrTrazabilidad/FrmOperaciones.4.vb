@@ -887,6 +887,12 @@ Partial Public Class FrmOperaciones
         If destino IsNot Nothing Then destino.Visible = ch.Checked
     End Sub
 
+    Private Sub ChDesTrazaPorAnimal_CheckedChanged(sender As Object, e As EventArgs) Handles ChDesTrazaPorAnimal.CheckedChanged
+        For Each c As Control In {LDespieceAgruparEnCajas, BDespieceAgruparEnCajas, LDespieceAsignarPeso, BDespieceAsignarPeso}
+            c.Visible = ChDesTrazaPorAnimal.Checked
+        Next
+    End Sub
+
     Private Sub TDesNombre_EditValueChanged(sender As Object, e As EventArgs) Handles TDesNombre.EditValueChanged
         If TDesNombre.Text <> "" Then XtraTabPageDespiece.Text = TDesNombre.Text
     End Sub
