@@ -84,4 +84,25 @@ Public Class EnlacesFacturas2Tests
         End Using
     End Sub
 
+    ' The invoice type chosen on a saved invoice is written by F11 (Grabar y cerrar) and shown when
+    ' it opens again; the values it opened with are not taken for changes.
+    <Fact>
+    Public Sub Factura_TipoElegidoSeGraba()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = ListaFacturas(b, "CTF2", Nothing, fra)
+            DirectCast(Base027.Ctl(l, "GridView1"), GridView).FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
+            Dim f = DirectCast(Base027.Abierto("FFra"), StrTrazabilidad.FFra)
+            Assert.NotEqual(Drawing.Color.DarkBlue, f.SL_TipoFactura.ForeColor)
+            f.SL_TipoFactura.Text = "R"
+            b.Dialogos.Respuesta = DialogResult.No
+            Base027.Clic(Base027.Ctl(f, "BGrabar"))
+            Assert.Equal("R", b.Valor("SELECT TIPO_FRA FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Dim g = b.Mostrar(New StrTrazabilidad.FFra With {.CodFra = fra})
+            Assert.Equal("R", DirectCast(g, StrTrazabilidad.FFra).SL_TipoFactura.Text)
+            g.Close()
+        End Using
+    End Sub
+
 End Class

@@ -47,6 +47,8 @@ Partial Public Class FFra
             _Eventos.KeyDown_TabConEnter(StrPanelCabecera)
 
             IniciarFactura()
+            AddHandler SL_TipoFactura.TextChanged, AddressOf SL_TextChanged
+            AddHandler SL_TipoOperacion.TextChanged, AddressOf SL_TextChanged
         Catch ex As Exception
             MostrarError(ex)
         End Try

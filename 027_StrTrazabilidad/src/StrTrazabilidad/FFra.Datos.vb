@@ -24,6 +24,7 @@ Namespace StrTrazabilidad
                 If v("DIVISA") <> "" Then LDivisa.Text = v("DIVISA")
                 TRefTercero.Text = v("REF_TERCERO")
                 If v("RegIva") <> "" Then SL_TipoOperacion.Text = v("RegIva")
+                If v("TIPO_FRA") <> "" Then SL_TipoFactura.Text = v("TIPO_FRA")
                 LBruto.Text = Format(SL.__DB.__A_Double(v("BRUTO_DIV")), FMTMoneda)
                 LBase.Text = Format(SL.__DB.__A_Double(v("BASE_DIV")), FMTMoneda)
                 LIva.Text = Format(SL.__DB.__A_Double(v("IVA_DIV")), FMTMoneda)
