@@ -140,8 +140,9 @@ Namespace StrTrazabilidad
             If Cod <> "" Then Doc.Fra.PantallaEditar(MdiParent, EsCompra, Cod)
         End Sub
 
+        ' A new invoice on the invoice screen (FFra, whose F4 saves its header), as Editar opens one.
         Private Sub TSB_Nueva_Click(sender As Object, e As EventArgs) Handles TSB_Nueva.Click
-            Doc.Fra.PantallaNueva(EsCompra, TTercero.Text, "", MdiParent)
+            Doc.Fra.PantallaEditar(MdiParent, EsCompra, "")
             RehacerLista()
         End Sub
 
