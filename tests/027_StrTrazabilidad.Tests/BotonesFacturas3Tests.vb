@@ -1,0 +1,152 @@
+''' <summary>
+''' Issue 32 on the invoice list (FFrasLista) and the invoice (FFra): the joined items that no test
+''' clicked, on a sales invoice made from a closed delivery note.
+''' </summary>
+Public Class BotonesFacturas3Tests
+
+    ' The list's items on the selection write the agency, the Intrastat delivery code, a field
+    ' named, the statistic codes and the accounts, and take the export mark off; the notes of the
+    ' invoices and their comparison are shown; the list is copied; the StrGeneradorArchivos and
+    ' text exports write their files; the credit risk is recalculated; invoice and receipt print;
+    ' a number typed in "from" is also the "to"; Nueva opens an invoice that F4 saves; Cerrar closes.
+    <Fact>
+    Public Sub Lista_SeleccionExportacionesImpresionYNueva()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = ListaFacturas(b, "CLI3", Nothing, fra)
+            Dim v = Function(c As String) b.Valor("SELECT " & c & " FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'")
+            b.Dialogos.Respuesta = DialogResult.Yes
+            b.Sql("UPDATE TB_TERCEROS SET AGENCIA='AGX' WHERE COD_TERCERO='CLI3'")
+            Elegir(b, "AGX")
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "AsignarAgenciaToolStripMenuItem"))
+            Responder(b, "ZZ9")
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "IntrTipEntAMenuItem"))
+            b.Dialogos.Acciones("XF_Inputbox") = Sub(x)
+                                                     Responder(b, "RP7")
+                                                     Responder(x, "REF_PEDIDO")
+                                                 End Sub
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "CambiarValorDeCampoToolStripMenuItem"))
+            Base027.Pausa()
+            Assert.Equal("AGX|ZZ9|RP7", v("AGENCIA+'|'+INTRA_CODENTA+'|'+REF_PEDIDO"))
+            b.Sql("UPDATE TB_CABFACT SET FECHA_EXP=GETDATE() WHERE COD_FACTURA='" & fra & "'")
+            b.Sql("UPDATE ARTICULOS SET COD_EST1='E1', CUENTA_VENTAS='70000001' WHERE COD_ARTICULO='AFAC'")
+            b.Sql("UPDATE TB_CENTROS SET NUM_CUENTA='43000001' WHERE COD_TERCERO='CLI3'")
+            Parametros(b, {"ContabCuentaVentas", "70000000"}, {"FraVComprobarRiesgo", "1"})
+            For Each n In {"QuitarMarcasDeExportadasToolStripMenuItem", "ReasignarCodigosEstadisticosMenuItem", "SeleccionAsignarCuentas"}
+                Todas(l) : Base027.Clic(Base027.Ctl(l, n))
+            Next
+            Assert.Equal("|43000001", v("'|'+ISNULL(CAST(FECHA_EXP AS VARCHAR),'')+CUENTA_CONT"))
+            Assert.Equal("E1|70000001", b.Valor("SELECT MAX(COD_EST1)+'|'+MAX(CUENTA_CONT) FROM TB_LINFACT WHERE COD_FACTURA='" & fra & "'"))
+            ' The rows each list window shows.
+            Dim filas = Function(item As String)
+                            Dim n = -1
+                            b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                                  n = DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Count
+                                                                  g.Close()
+                                                              End Sub
+                            Todas(l) : Base027.Clic(Base027.Ctl(l, item))
+                            Return n
+                        End Function
+            Assert.Equal({1, 1, 0}, {filas("VerAlbaranesMenuItem"), filas("ComparativoAlbFraMenuItem"), filas("DiferenciasAlbFraMenuItem")})
+            Clipboard.Clear()
+            Base027.Clic(Base027.Ctl(l, "CopiarListadoCompletoToolStripMenuItem"))
+            Assert.Contains(fra, Clipboard.GetText())
+            ' A StrGeneradorArchivos template and a text format (type FV) on the invoices listed.
+            Dim dir = IO.Path.Combine(IO.Path.GetTempPath, "FrasLista-" & Guid.NewGuid.ToString("N"))
+            IO.Directory.CreateDirectory(dir)
+            For Each t In {"ZE_EXPORT_CAB", "ZE_EXPORT_SECC", "ZE_EXPORT_OBJ"}
+                b.Sql("DELETE FROM " & t & " WHERE CODIGO='FVX'")
+            Next
+            b.Sql("INSERT INTO ZE_EXPORT_CAB (CODIGO, NOMBRE, ARCHIVO, REEMPLAZAR) VALUES ('FVX', 'FVX', '" & dir & "/fvx.txt', '1')")
+            b.Sql("INSERT INTO ZE_EXPORT_SECC (CODIGO, SECCION, ORDEN, NOMBRE, TIPO, SALTO_LINEA, CAMPOS1, TABLAS, ORDENACION, TIPO_DATOS) VALUES ('FVX', 1, 1, 'S1', 'N', '1', '*', 'TB_CABFACT', 'COD_FACTURA', 'L')")
+            b.Sql("INSERT INTO ZE_EXPORT_OBJ (CODIGO, SECCION, OBJETO, ORDEN, TIPO, VALOR) VALUES ('FVX', 1, 1, 1, 'C', 'COD_FACTURA')")
+            Responder(b, "FVX")
+            Base027.Clic(Base027.Ctl(l, "ExportarStrGeneradorArchivosMenuItem"))
+            Assert.Equal(fra, IO.File.ReadAllText(IO.Path.Combine(dir, "fvx.txt")).Trim)
+            b.Sql("DELETE FROM TB_ARCHIVOS_EXP WHERE CODIGO='TXF'")
+            b.Sql("INSERT INTO TB_ARCHIVOS_EXP (CODIGO, ARCHIVO_DESTINO, Nombre, Tipo, CAMPOS1, tablas, CAMPOS_INDICE, SEP_CAMPOS, SEP_DECIMAL) VALUES ('TXF', '" & dir & "/txf.txt', 'Texto', 'FV', 'TOTAL_DIV', 'TB_CABFACT', 'COD_FACTURA', ';', '.')")
+            Elegir(b, "TXF")
+            Base027.Clic(Base027.Ctl(l, "ExportarArchivoTextoMenu"))
+            Assert.Equal("6.05;", IO.File.ReadAllText(IO.Path.Combine(dir, "txf.txt")).Trim)
+            IO.Directory.Delete(dir, True)
+            ' The customer's credit takes what its invoices leave pending.
+            b.Sql("DELETE FROM TB_CREDITOS WHERE COD_TERCERO='CLI3'")
+            b.Sql("INSERT INTO TB_CREDITOS (COD_TERCERO, Empresa) VALUES ('CLI3', 'EMP1')")
+            Base027.Clic(Base027.Ctl(l, "RecalcularRiestgoToolStripMenuItem"))
+            Assert.Equal("6.05", b.Valor("SELECT PTE_RECIBIR FROM TB_CREDITOS WHERE COD_TERCERO='CLI3'"))
+            ' The invoices of the selection (made definitive) and the receipt of the one in focus.
+            Informe(b, "RECV", "TB_CABFACT", "COD_FACTURA")
+            Parametros(b, {"FraVCodImpresion", "RECV"}, {"FraVCodImprRecibo", "RECV"})
+            Dim antes = Base027.Trabajos()
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "ImprimirFacturasToolStripMenuItem"))
+            Vista(l).FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "ImprimirReciboMenu"))
+            Esperar(antes + 2)
+            Assert.Equal(antes + 2, Base027.Trabajos())
+            Assert.Equal("D", v("ESTADO"))
+            Escribir(l, "TNumero_0", "5")
+            Salir(Ctrl(l, "TNumero_0"))
+            Assert.Equal("5", Texto(l, "TNumero_1"))
+            Base027.Clic(Base027.Ctl(l, "TSB_Nueva"))
+            Dim f = DirectCast(Base027.Abierto("FFra"), StrTrazabilidad.FFra)
+            Assert.Equal("", f.CodFra)
+            Escribir(f, "TTercero", "CLI3")
+            Escribir(f, "TSerie", "MM")
+            Base027.Clic(Base027.Ctl(f, "BLineas"))
+            Assert.Equal("CLI3", b.Valor("SELECT COD_TERCERO FROM TB_CABFACT WHERE COD_FACTURA='" & f.CodFra & "'"))
+            Base027.Clic(Base027.Ctl(l, "TSB_Cerrar"))
+            Assert.True(l.IsDisposed)
+        End Using
+    End Sub
+
+    ' The invoice's F4 Nuevo saves a line through FFraLinea and F6 Borrar deletes it, each
+    ' recalculating the total; Pie hides the foot; Editar resumen / detalle show their rows;
+    ' Cancelar closes. On a new invoice the third party's "..." picks it and shows its name.
+    <Fact>
+    Public Sub Factura_NuevaLineaBorrarPieYTercero()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = ListaFacturas(b, "CFR3", Nothing, fra)
+            Vista(l).FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
+            Dim f = Base027.Abierto("FFra")
+            Dim lineas = Function() b.Valor("SELECT CAST(COUNT(*) AS VARCHAR)+'|'+CAST(MAX(C.TOTAL_DIV) AS VARCHAR) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_FACTURA='" & fra & "'")
+            Base027.Clic(Base027.Ctl(f, "BLineas"))
+            ' 2 units of AFAC at 4 (priced per unit) and 21 % VAT: 9.68 more.
+            b.Dialogos.Acciones("FFraLinea") = Sub(x)
+                                                   Escribir(x, "TCodArt", "AFAC")
+                                                   Salir(Ctrl(x, "TCodArt"))
+                                                   Escribir(x, "TUd1", "2") : Escribir(x, "TUd2", "3") : Escribir(x, "TPrecio", "4")
+                                                   Base027.Clic(Base027.Ctl(x, "BGrabar"))
+                                                   x.Close()
+                                               End Sub
+            Base027.Clic(Base027.Ctl(f, "BNuevaLinea"))
+            Assert.Equal("3|15.73", lineas())
+            DirectCast(Base027.Ctl(f, "XtraTabC"), DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(Base027.Ctl(f, "XtraTabPageLineas"), DevExpress.XtraTab.XtraTabPage)
+            Base027.Pausa()
+            DirectCast(Base027.Ctl(f, "LvLineas"), ListView).Items.Cast(Of ListViewItem).First(Function(i) i.Text = "3").Selected = True
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(f, "BBorrarLinea"))
+            Assert.Equal("2|6.05", lineas())
+            Base027.Clic(Base027.Ctl(f, "BPie"))
+            Assert.False(Ctrl(f, "TabControlPie").Visible)
+            Dim vistas As New List(Of String)
+            For Each item In {"EditarResumenToolStripMenuItem", "EditarDetalleToolStripMenuItem"}
+                b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                      vistas.Add(g.Text & ":" & DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Count)
+                                                      g.Close()
+                                                  End Sub
+                Base027.Clic(Base027.Ctl(f, item))
+            Next
+            Assert.Equal({"Resumen de la factura " & fra & ":1", "Detalle de la factura " & fra & ":0"}, vistas)
+            Base027.Clic(Base027.Ctl(f, "BCancelar"))
+            Assert.True(f.IsDisposed)
+            Dim n = b.Mostrar(New StrTrazabilidad.FFra With {.EsCompra = False, .CodFra = ""})
+            ElegirEnLista(b, "CFR3")
+            Base027.Clic(Base027.Ctl(n, "BTercero"))
+            Base027.Pausa()
+            Assert.Equal("CFR3|Cliente CFR3", Texto(n, "TTercero") & "|" & Texto(n, "LTercero"))
+        End Using
+    End Sub
+
+End Class
