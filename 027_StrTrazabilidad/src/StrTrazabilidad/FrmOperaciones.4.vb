@@ -839,7 +839,7 @@ Partial Public Class FrmOperaciones
     Private Sub BGrupoOperarios_Click(sender As Object, e As EventArgs) Handles BGrupoOperarios.Click
         Try
             Dim sel As String = _core.Empresa.Personal.WinPantallaSeleccionarOperario(Nothing, True)
-            Dim ops As String() = sel.Split(","c).Select(Function(x) x.Trim).Where(Function(x) x <> "").ToArray
+            Dim ops As String() = sel.Split(";"c).Select(Function(x) x.Trim).Where(Function(x) x <> "").ToArray
             _core.Empresa.Produccion.Productividad.Operarios = ops
             _core.Empresa.Produccion.Productividad.OperariosPerfiles = ops.Select(Function(x) "").ToArray
             ColocaGrupoOperarios()

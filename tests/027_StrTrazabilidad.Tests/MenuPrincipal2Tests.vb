@@ -1,0 +1,91 @@
+''' <summary>
+''' Issue 32 on FMain: the menu items whose job no other test clicked, clicked as the user does.
+''' </summary>
+Public Class MenuPrincipal2Tests
+
+    ' Conexión › Impresora, Generar HTML and Salir; Mantenimiento › Operaciones, Posiciones, DC de
+    ' cuentas; Vacuno › Información a ganaderos; Compras › Recepción, Nuevo albarán de compra;
+    ' Ventas › Nuevo albarán; A3ERP › Asientos desde Excel; Ventana › Mostrar barra de herramientas.
+    <Fact>
+    Public Sub MenuPrincipal_OpcionesSinPrueba()
+        Using b As New Base027
+            Dim html = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Html", "LorvaRa")
+            IO.Directory.CreateDirectory(html)
+            IO.File.WriteAllText(IO.Path.Combine(html, "Ayuda H39.html"), "<html></html>")
+            b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='H39U'")
+            b.Sql("DELETE FROM TB_POSICIONES WHERE UBICACION='H39U'")
+            b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre, CH_Por_Posiciones) VALUES ('H39U', 'Cámara H39', 1)")
+            b.Sql("INSERT INTO TB_POSICIONES (UBICACION, POSICION) VALUES ('H39U', 'H39-P1')")
+            Parametros(b, {"NoUsarScic", "1"})
+            Dim nexus = A3(b)
+            Try
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                Dim abre = Function(item As String, tipo As String) As Boolean
+                               Dim antes = b.Dialogos.Vistos.Count
+                               Base027.Clic(Base027.Ctl(m, item))
+                               Base027.Pausa()
+                               Dim hijo = m.MdiChildren.FirstOrDefault(Function(h) h.GetType.Name = tipo)
+                               If hijo IsNot Nothing Then hijo.Close() : Return True
+                               Return b.Dialogos.Vistos.Skip(antes).Any(Function(v) v.StartsWith(tipo & ":"))
+                           End Function
+                ' Screens that open (a child of FMain, or a modal window by its title).
+                Assert.True(abre("ImpresoraToolStripMenuItem", "Print"), String.Join(" / ", b.Dialogos.Vistos))
+                Assert.True(abre("OperacionesDeRegistroDeDatosToolStripMenuItem", "FrmOperaciones"))
+                Assert.True(abre("MatVInfoGanaderosMenuItem", "Información de sacrificio"))
+                Assert.True(abre("RecepcionPedidosMenuItem", "Recepción"))
+                Assert.True(abre("ComprasNuevoAlbaranMenuItem", "Documento de compra"))
+                Assert.True(abre("NuevoAlbaránToolStripMenuItem", "FAlbVEditar"))
+                ' Generar HTML: the pages of Html\LorvaRa as items.
+                Base027.Clic(Base027.Ctl(m, "GenerarHtmlMenuItem"))
+                Assert.Equal({"Ayuda H39"}, DirectCast(Base027.Ctl(m, "GenerarHtmlMenuItem"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).Select(Function(x) x.Text))
+                ' Posiciones: the positions of the location chosen.
+                Dim posiciones = ""
+                ElegirEnLista(b, "H39U")
+                b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                      posiciones = String.Join(",", DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(1).Text))
+                                                      g.Close()
+                                                  End Sub
+                Base027.Clic(Base027.Ctl(m, "AmacenPosicionesMenuItem"))
+                Base027.Pausa()
+                Assert.Equal("H39-P1", posiciones)
+                ' DC de cuentas bancarias: entidad, oficina and cuenta asked in turn.
+                Dim datos As New Queue(Of String)({"2100", "0418", "0200051332"})
+                Dim pedir As Action(Of Form) = Nothing
+                pedir = Sub(w)
+                            If datos.Count > 1 Then b.Dialogos.Acciones("Form") = pedir
+                            Responder(w, datos.Dequeue)
+                        End Sub
+                b.Dialogos.Acciones("Form") = pedir
+                Base027.Clic(Base027.Ctl(m, "CalculoDeDCDeCuentasBancariasToolStripMenuItem"))
+                Base027.Pausa()
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("DC: 45"))
+                ' Asientos desde Excel: the entry pasted is posted in A3.
+                b.Dialogos.Acciones("FImportarPegado") = Sub(w)
+                                                             Dim p = DirectCast(w, PelvoTra.FImportarPegado)
+                                                             p.TDatos.Text = "Fecha" & vbTab & "Cuenta" & vbTab & "Debe" & vbTab & "Haber" & vbTab & "Concepto" & vbCrLf &
+                                                                 "2026-12-01" & vbTab & "472" & vbTab & "10" & vbTab & "0" & vbTab & "H39" & vbCrLf &
+                                                                 "2026-12-01" & vbTab & "4700" & vbTab & "0" & vbTab & "10" & vbTab & "H39"
+                                                             p.Importar()
+                                                             p.Close()
+                                                         End Sub
+                Base027.Clic(Base027.Ctl(m, "AsientosDesdeExcelMenuItem"))
+                Base027.Pausa()
+                Assert.Equal("472,4700", SL.__DB.__A_Texto(nexus.DimeValorCampo("SELECT GROUP_CONCAT(CUENTA) FROM (SELECT CUENTA FROM ASIENTOS WHERE CONCEPTO='H39' ORDER BY LINEA)")))
+                ' Mostrar barra de herramientas: the check hides and shows the toolbar.
+                Dim barra = DirectCast(Base027.Ctl(m, "TS_Barra"), Control)
+                Dim check = DirectCast(Base027.Ctl(m, "MostrarBarraHerramientasMenu"), ToolStripMenuItem)
+                For i = 1 To 2
+                    Base027.Clic(check)
+                    Assert.Equal(check.Checked, barra.Visible)
+                Next
+                ' Salir closes the program's window.
+                Base027.Clic(Base027.Ctl(m, "SalirToolStripMenuItem"))
+                Assert.True(m.IsDisposed OrElse Not m.Visible)
+            Finally
+                Parametros(b, {"NoUsarScic", Nothing})
+                IO.Directory.Delete(html, True)
+            End Try
+        End Using
+    End Sub
+
+End Class
