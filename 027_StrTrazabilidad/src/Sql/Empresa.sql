@@ -1335,6 +1335,37 @@ CREATE TABLE MV_EstadoVet (
     PRIMARY KEY (Estado)
 );
 
+CREATE TABLE MV_TiposLiquidacion (
+    Tipo varchar(15) NOT NULL,
+    Nombre varchar(50),
+    Observacion text,
+    EmpresaMatadero varchar(4),
+    EsMaquila bit,
+    EmpresaCompra varchar(4),
+    AgruparLiquidaciones bit,
+    Documento varchar(10),
+    PRIMARY KEY (Tipo)
+);
+
+CREATE TABLE MV_LiquidacionLinea (
+    Tipo varchar(15) NOT NULL,
+    Codigo varchar(7) NOT NULL,
+    Nombre varchar(50),
+    Orden int,
+    Observacion text,
+    Precio float,
+    PesoDesde float,
+    PesoHasta float,
+    FormulaCantidad varchar(255),
+    FormulaPeso varchar(255),
+    TipoPrecio int,
+    TipoFra varchar(2),
+    CondicionLinea varchar(255),
+    TipoAgrupacion varchar(15),
+    Tarifa varchar(15),
+    PRIMARY KEY (Tipo, Codigo)
+);
+
 CREATE TABLE MV_TiposClasificacion (
     Tipo varchar(15) NOT NULL,
     Nombre varchar(50),

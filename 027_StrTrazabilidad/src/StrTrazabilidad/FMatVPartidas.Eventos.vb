@@ -63,7 +63,9 @@ Namespace StrTrazabilidad
         Private Sub GenerarLiquidacionesMatanzaMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarLiquidacionesMatanzaMenuItem.Click
             Dim FF As New SW.FListaMensajes
             Dim ids = IdsLista()
-            If ids.Any AndAlso StrT.Doc.MatV.Partidas.GenerarLiquidacionMatanza("Id IN (" & String.Join(",", ids.Select(Function(i) CInt(i))) & ")", FF, "") Then FF.NuevaLinea("Liquidación generada")
+            Dim Fecha As String = Format(Now, "d")
+            If ids.Any AndAlso SW.Util.StrInputBox("Fecha de las liquidaciones:", Fecha, False, True, "", False, False, False, False) AndAlso
+               StrT.Doc.MatV.Partidas.GenerarLiquidacionMatanza("Id IN (" & String.Join(",", ids.Select(Function(i) CInt(i))) & ")", FF, Fecha) Then FF.NuevaLinea("Liquidación generada")
             FF.ShowDialog()
             RellenaLista()
         End Sub
