@@ -336,4 +336,45 @@ Public Class BotonesTercerosTests
         End Using
     End Sub
 
+    ' The card's F12 in the second address's street type picks it from the street types (L_Siglas),
+    ' saved with Aceptar.
+    <Fact>
+    Public Sub Ficha_F12EnLaSiglaDeLaSegundaDireccion()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("DELETE FROM Sistema..L_Siglas WHERE Sigla='H3S'")
+            b.Sql("INSERT INTO Sistema..L_Siglas (Sigla,Nombre) VALUES ('H3S','Senda H3')")
+            Dim f = Ficha(b, "H33A")
+            Elegir(b, "H3S")
+            ElegirCodigo(b, "H3S")
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Base027.Ctl(f, "TSigla2"), {New KeyEventArgs(Keys.F12)})
+            Base027.Pausa()
+            Assert.True("H3S" = Texto(f, "TSigla2"), String.Join(" / ", b.Dialogos.Vistos))
+            Base027.Clic(Base027.Ctl(f, "BAceptar"))
+            Assert.Equal("H3S", b.Valor("SELECT DIR2_SIGLA FROM TB_TERCEROS WHERE COD_TERCERO='H33A'"))
+        End Using
+    End Sub
+
+    ' The centre's card: Provincia, the four report formats, Tarifa lista and the cost centres'
+    ' "..." write the code picked in their boxes, and Aceptar saves them to TB_CENTROS.
+    <Fact>
+    Public Sub Centro_ProvinciaFormatosTarifaListaYCentrosDeCoste()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("DELETE FROM TB_CENTROS_COSTE WHERE Centro_Coste='H3K'")
+            b.Sql("INSERT INTO TB_CENTROS_COSTE (Centro_Coste,Nombre) VALUES ('H3K','Coste H3')")
+            Dim f = b.Mostrar(New StrTrazabilidad.FTercerosCentro With {._CodTercero = "H33A", ._TipoTercero = "H3C", ._CodCentro = "01"})
+            DirectCast(Base027.Ctl(f, "TPais"), Control).Text = "H3"
+            For Each p In {"BProvincia|H31", "BFmtAlbV|H3INF", "BFmtAlbVII|H3INF", "BFmtFraV|H3INF", "BFmtTarifa|H3INF", "BTarifaLista|H3V",
+                           "BCentroCoste|H3K", "BCentroCoste3|H3K", "BCentroCostePro|H3K", "BCentroCostePro2|H3K", "BCentroCostePro3|H3K"}
+                Dim c = p.Split("|"c)
+                Pulsar(b, f, c(0), c(1))
+                Assert.True(Texto(f, "T" & c(0).Substring(1)) = c(1), c(0) & ": " & Texto(f, "T" & c(0).Substring(1)) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Next
+            Base027.Clic(Base027.Ctl(f, "BAceptar"))
+            Assert.Equal("H31|H3INF|H3INF|H3INF|H3INF|H3V|H3K|H3K|H3K|H3K|H3K",
+                         b.Valor("SELECT COD_PROVINCIA || '|' || FORM_ALBV || '|' || FORM_ALBV_II || '|' || FORM_FRAV || '|' || FORM_TARIFA || '|' || TARIFA_LISTA || '|' || CENTRO_COSTE || '|' || CENTRO_COSTE3 || '|' || CENTRO_COSTE_PRO || '|' || CENTRO_COSTE_PRO2 || '|' || CENTRO_COSTE_PRO3 FROM TB_CENTROS WHERE COD_TERCERO='H33A' AND COD_CENTRO='01'"))
+        End Using
+    End Sub
+
 End Class

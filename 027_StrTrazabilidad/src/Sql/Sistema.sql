@@ -613,6 +613,18 @@ CREATE TABLE L_Localidades (
     PRIMARY KEY (Localidad)
 );
 
+CREATE TABLE L_Siglas (
+    Sigla varchar(4) NOT NULL,
+    Nombre varchar(50),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    PRIMARY KEY (Sigla)
+);
+
 CREATE TABLE T_Modulos (
     IdModulo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Modulo varchar(25) NOT NULL,
