@@ -149,4 +149,41 @@ Public Class BotonesPorcino2Tests
         End Using
     End Sub
 
+    ' The day's list, once filled, saves its layout when it closes (FormClosing empties the grid).
+    <Fact>
+    Public Sub ListaDeMatanzaPorcino_AlCerrarGuardaLaDisposicion()
+        Using b As New Base027
+            Dim archivo = ""
+            b.Dialogos.Acciones("FMatanzaPorcino") =
+                Sub(f)
+                    Base027.Clic(Base027.Ctl(f, "BRellenar"))
+                    Dim g = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager)
+                    Dim anterior = Function(n As String) CStr(GetType(DorraLor.XtraGridManager).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(g))
+                    archivo = DorraLor.XtraGridManager.sh_DimeArchivoLayout(anterior("_TipoListaAnterior"), anterior("_CodigoListaAnterior"), g.CarpetaLayouts)
+                    If IO.File.Exists(archivo) Then IO.File.Delete(archivo)
+                    f.Close()
+                End Sub
+            StrTrazabilidad.ClMatanzaPorcino.MostrarLista(Nothing, "")
+            Assert.True(archivo <> "" AndAlso IO.File.Exists(archivo), archivo & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' The planning line: F3 accepts it as "(F3) Aceptar" does, writing TB_MATANZA_PLANIF.
+    <Fact>
+    Public Sub LineaDePlanificacion_F3Acepta()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='GH35'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('GH35', 'Granja H35', 'A')")
+            b.Sql("DELETE FROM TB_MATANZA_PLANIF WHERE PROVEEDOR='GH35'")
+            b.Dialogos.Acciones("FMatanzaPorcinoRegistrarPartida") =
+                Sub(r)
+                    DirectCast(Base027.Ctl(r, "TTercero"), TextBox).Text = "GH35"
+                    DirectCast(Base027.Ctl(r, "TUds"), TextBox).Text = "3"
+                    GetType(Form).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(r, {New KeyEventArgs(Keys.F3)})
+                End Sub
+            Dim resultado = New StrTrazabilidad.FMatanzaPorcinoRegistrarPartida().ShowDialog()
+            Assert.True(resultado = DialogResult.OK AndAlso "3" = b.Valor("SELECT N_UDS FROM TB_MATANZA_PLANIF WHERE PROVEEDOR='GH35'"), resultado.ToString & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class
