@@ -25,9 +25,10 @@ Public Class BotonesVacuno3Tests
 
     ' Lots list: Selección › Generar liquidaciones de compra / de maquila write a purchase invoice
     ' of the lot chosen (FraCCanales, FraCCueros); Filtro actual › Generar liquidaciones de compra
-    ' and de matanza settle the lot listed (FraCCanales, FraCMatanza on the date asked); Actual ›
-    ' Editar factura de compra opens that invoice, Imprimir liquidación prevista marks the lot
-    ' settled, and Definición de clientes y proveedores opens the farmer's slaughter data.
+    ' and de matanza settle the lot listed (FraCCanales, FraCMatanza on the date asked, of its own
+    ' animals); Actual › Editar factura de compra opens that invoice, Imprimir liquidación prevista
+    ' marks the lot settled, and Definición de clientes y proveedores opens the farmer's slaughter
+    ' data.
     <Fact>
     Public Sub Partidas_LiquidacionesFacturaYDatosDeMatanza()
         Using b As New Base027
@@ -77,6 +78,8 @@ Public Class BotonesVacuno3Tests
             Dim fras = Function(id As String) b.Valor("SELECT (FraCCanales IS NOT NULL) || (FraCCueros IS NOT NULL) || (FraCMatanza IS NOT NULL) || '|' || COALESCE(Liquidado, 0) FROM MV_Partidas WHERE Id=" & id)
             Assert.True("110|0" = fras(elegida) AndAlso "101|1" = fras(listada), fras(elegida) & " " & fras(listada) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal(4, CInt(b.Valor("SELECT COUNT(*) FROM TB_CABFACTC WHERE COD_TERCERO IN ('H33L1', 'H33L2')")))
+            ' The slaughter settlement's line counts the animals of the lot settled only.
+            Assert.Equal("2|580", b.Valor("SELECT CAST(UD AS INT) || '|' || CAST(KG AS INT) FROM TB_LINFACTC WHERE COD_FACTURA=(SELECT FraCMatanza FROM MV_Partidas WHERE Id=" & listada & ")"))
             Assert.Equal({b.Valor("SELECT FraCCanales FROM MV_Partidas WHERE Id=" & listada), "Datos de matanza de H33L2"}, vistos.ToArray)
         End Using
     End Sub

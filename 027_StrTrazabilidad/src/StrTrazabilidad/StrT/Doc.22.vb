@@ -158,6 +158,8 @@ Namespace StrTrazabilidad.StrT
                         ' When the settlement type has no lines, the function returns False and
                         ' adds no message to FF.
                         If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then Exit Function
+                        ' The lots settled, as CalculaFormulaCantidad takes them (Ids separated by ';').
+                        Dim IdsPartidas As String = String.Join(";", _Sesion.Db.DataTable("SELECT Id FROM MV_Partidas WHERE " & FiltroPartidas, Nothing, "Table", False).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
 
                         Dim EsCompra As Boolean
                         Dim NumFra As String = ""
@@ -232,8 +234,8 @@ Namespace StrTrazabilidad.StrT
                             Dim Observacion As String = R(9).ToString
                             Dim CondicionLinea As String = R(10).ToString
 
-                            Dim Cantidad As Decimal = CalculaFormulaCantidad("", FormulaCantidad, PesoDesde, PesoHasta, CondicionLinea)
-                            Dim Peso As Double = CalculaFormulaCantidad("", FormulaPeso, PesoDesde, PesoHasta, CondicionLinea)
+                            Dim Cantidad As Decimal = CalculaFormulaCantidad(IdsPartidas, FormulaCantidad, PesoDesde, PesoHasta, CondicionLinea)
+                            Dim Peso As Double = CalculaFormulaCantidad(IdsPartidas, FormulaPeso, PesoDesde, PesoHasta, CondicionLinea)
 
 
                             ' This rounds the weight to the weight display format. For example,
