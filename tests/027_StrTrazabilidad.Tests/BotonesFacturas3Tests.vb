@@ -74,6 +74,7 @@ Public Class BotonesFacturas3Tests
             b.Sql("INSERT INTO TB_CREDITOS (COD_TERCERO, Empresa) VALUES ('CLI3', 'EMP1')")
             Base027.Clic(Base027.Ctl(l, "RecalcularRiestgoToolStripMenuItem"))
             Assert.Equal("6.05", b.Valor("SELECT PTE_RECIBIR FROM TB_CREDITOS WHERE COD_TERCERO='CLI3'"))
+            Parametros(b, {"ContabCuentaVentas", Nothing}, {"FraVComprobarRiesgo", Nothing})
             ' The invoices of the selection (made definitive) and the receipt of the one in focus.
             Informe(b, "RECV", "TB_CABFACT", "COD_FACTURA")
             Parametros(b, {"FraVCodImpresion", "RECV"}, {"FraVCodImprRecibo", "RECV"})
@@ -96,6 +97,7 @@ Public Class BotonesFacturas3Tests
             Assert.Equal("CLI3", b.Valor("SELECT COD_TERCERO FROM TB_CABFACT WHERE COD_FACTURA='" & f.CodFra & "'"))
             Base027.Clic(Base027.Ctl(l, "TSB_Cerrar"))
             Assert.True(l.IsDisposed)
+            Parametros(b, {"FraVCodImpresion", Nothing}, {"FraVCodImprRecibo", Nothing})
         End Using
     End Sub
 

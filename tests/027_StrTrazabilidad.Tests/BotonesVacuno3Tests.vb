@@ -92,14 +92,7 @@ Public Class BotonesVacuno3Tests
     Public Sub Romaneo_CambiarSeleccion_YEditarRegistros()
         Using b As New Base027
             Dim id = Lote(b, "H33L3")
-            Dim respuestas As New Queue(Of String)({"X", "Guia", "G-33L"})
-            Dim entrada As Action(Of Form) = Nothing
-            entrada = Sub(x)
-                          b.Dialogos.Acciones("XF_Inputbox") = entrada
-                          DirectCast(Base027.Ctl(x, "TRespuesta"), TextBox).Text = respuestas.Dequeue()
-                          Base027.Clic(Base027.Ctl(x, "BAceptar"))
-                      End Sub
-            b.Dialogos.Acciones("XF_Inputbox") = entrada
+            Responder(b, "X", "Guia", "G-33L")
             b.Dialogos.Respuesta = DialogResult.Yes
             Dim edicion = ""
             b.Dialogos.Acciones("FMatVRomaneo") =

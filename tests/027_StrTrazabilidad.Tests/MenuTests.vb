@@ -292,4 +292,23 @@ Public Class MenuTests
         End Using
     End Sub
 
+    ' ? › Links: the links of TB_LINKS (system database) by group, each group once however often the
+    ' menu opens.
+    <Fact>
+    Public Sub Ayuda_LinksPorGrupo()
+        Using b As New Base027
+            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM TB_LINKS", False)
+            b.ST.Core.dbComunes.EjecutarSql("INSERT INTO TB_LINKS (NOMBRE, GRUPO, RUTA, ORDEN) VALUES ('Manual', 'Documentos', 'manual.pdf', 1)", False)
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            For i = 1 To 2
+                f.AyudaPrincipalMenuItem.ShowDropDown()
+                Base027.Pausa(100)
+                f.AyudaPrincipalMenuItem.HideDropDown()
+            Next
+            Dim grupos = f.LinksMenuItem.DropDownItems.Cast(Of ToolStripMenuItem).ToList
+            Assert.Equal({"Documentos"}, grupos.Select(Function(g) g.Text))
+            Assert.Equal({"Manual"}, grupos(0).DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+        End Using
+    End Sub
+
 End Class

@@ -13,10 +13,11 @@ Public Module Respuestas
         If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
     End Sub
 
-    ' The next input box (XF_Inputbox) answered with a text.
-    Public Sub Responder(b As Base027, texto As String)
+    ' The next input boxes (XF_Inputbox) answered in turn, one text each.
+    Public Sub Responder(b As Base027, ParamArray textos() As String)
         b.Dialogos.Acciones("XF_Inputbox") = Sub(x)
-                                                 DirectCast(Base027.Ctl(x, "TRespuesta"), TextBox).Text = texto
+                                                 If textos.Length > 1 Then Responder(b, textos.Skip(1).ToArray)
+                                                 DirectCast(Base027.Ctl(x, "TRespuesta"), TextBox).Text = textos(0)
                                                  Base027.Clic(Base027.Ctl(x, "BAceptar"))
                                              End Sub
     End Sub

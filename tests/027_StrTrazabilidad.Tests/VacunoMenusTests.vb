@@ -137,14 +137,7 @@ Public Class VacunoMenusTests
     Public Sub Partidas_ValorDeCampoDeLasElegidas_YActivarLaAnulada()
         Using b As New Base027
             Dim id = PartidaEnMatanza(b, "P", "ES350000031")
-            Dim respuestas As New Queue(Of String)({"Guia", "G-35B"})
-            Dim entrada As Action(Of Form) = Nothing
-            entrada = Sub(x)
-                          b.Dialogos.Acciones("XF_Inputbox") = entrada
-                          DirectCast(Base027.Ctl(x, "TRespuesta"), TextBox).Text = respuestas.Dequeue()
-                          Base027.Clic(Base027.Ctl(x, "BAceptar"))
-                      End Sub
-            b.Dialogos.Acciones("XF_Inputbox") = entrada
+            Responder(b, "Guia", "G-35B")
             b.Dialogos.Respuesta = DialogResult.Yes
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)

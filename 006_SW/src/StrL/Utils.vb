@@ -90,14 +90,18 @@ Public Class __Links
 
     ''' <summary>
     ''' Fills the menu with one submenu per group and an item per link that opens it. With
-    ''' limpiar the menu's previous items go first.
+    ''' limpiar the menu's previous items go first; the groups of an earlier fill are always
+    ''' replaced, so a menu filled each time it opens shows each group once.
     ''' </summary>
     Public Function RellenaMenuGrupos(menu As WF.ToolStripMenuItem, Optional limpiar As Boolean = True) As Boolean
         Dim dt = _db.DataTable("SELECT GRUPO, NOMBRE, RUTA FROM " & Tabla & " ORDER BY GRUPO, ORDEN, NOMBRE", Nothing, "Table", False)
         If dt Is Nothing Then Return False
         If limpiar Then menu.DropDownItems.Clear()
+        For Each anterior In menu.DropDownItems.OfType(Of WF.ToolStripItem).Where(Function(i) Equals(i.Tag, Tabla)).ToList
+            menu.DropDownItems.Remove(anterior)
+        Next
         For Each g In dt.AsEnumerable.GroupBy(Function(r) r("GRUPO").ToString)
-            Dim sub_ As New WF.ToolStripMenuItem(g.Key)
+            Dim sub_ As New WF.ToolStripMenuItem(g.Key) With {.Tag = Tabla}
             For Each r In g
                 Dim ruta = r("RUTA").ToString
                 sub_.DropDownItems.Add(r("NOMBRE").ToString, Nothing, Sub(s, e) SW.Sistema.EjecutarArchivo(ruta))

@@ -596,6 +596,14 @@ CREATE TABLE L_Provincias (
     PRIMARY KEY (Pais, Provincia)
 );
 
+CREATE TABLE TB_LINKS (
+    NOMBRE nvarchar(100) NOT NULL,
+    GRUPO nvarchar(50) NOT NULL,
+    RUTA nvarchar(500) NOT NULL,
+    ORDEN int,
+    PRIMARY KEY (NOMBRE)
+);
+
 CREATE TABLE L_Localidades (
     Localidad varchar(15) NOT NULL,
     Poblacion varchar(50),
