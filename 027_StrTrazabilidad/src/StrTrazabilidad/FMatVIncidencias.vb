@@ -76,6 +76,7 @@ Class FMatVIncidencias
             Dim Cajas As Object() = CType(_Sesion.Db, SL.__DB).DimeValorCampos(Sql)
             If Cajas IsNot Nothing Then
                 ' The indexes follow the column order of the SELECT above.
+                Me.TIncidencia.Text = z_Incidencia
                 Me.TDescripcion.Text = Cajas(0).ToString
                 Me.TNetoDecomisado.Text = Cajas(1).ToString
                 Me.TObservacion.Text = Cajas(2).ToString
