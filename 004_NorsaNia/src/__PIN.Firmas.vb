@@ -47,7 +47,7 @@ Partial Public Class __PIN
         Dim n As Integer = 0
         For Each codigo As String In If(documentos, New String() {})
             If codigo = "" Then Continue For
-            ComprobarDoc(documento, codigo, True, observacion)
+            ComprobarDoc(documento, codigo, True)
             Dim f As DataTable = __Consulta.Tabla(_db, "SELECT IdFirma FROM " & Tabla & Condicion(documento, codigo) & " AND Usuario=@p2", documento, codigo, _usuario)
             If f IsNot Nothing AndAlso f.Rows.Count > 0 AndAlso ColocarHuellaDigital(SL.__DB.__A_Integer(f.Rows(0)(0))) Then
                 n += 1

@@ -30,8 +30,10 @@ Public Class __PIN
         Return est.ComprobarEstructura(db, errores)
     End Function
 
-    ''' <summary>Makes sure the user has a signature row for a document (a pending one is created when asked). True when it exists.</summary>
-    Public Function ComprobarDoc(documento As String, codigo As String, Optional crearSiNoExiste As Boolean = True, Optional observacion As String = "") As Boolean
+    ''' <summary>Makes sure the user has a signature row for a document (a pending one is created when asked). True when it exists. perfilesQueHanFirmado gets the profiles of the users who have signed it, joined by ",".</summary>
+    Public Function ComprobarDoc(documento As String, codigo As String, Optional crearSiNoExiste As Boolean = True, Optional ByRef perfilesQueHanFirmado As String = "") As Boolean
+        Dim p As DataTable = __Consulta.Tabla(_db, "SELECT DISTINCT U.Perfil FROM " & Tabla & " F JOIN S_Usuarios U ON U.Usuario=F.Usuario WHERE F.Documento=@p0 AND F.Codigo=@p1 AND F.Fecha IS NOT NULL", documento, codigo)
+        perfilesQueHanFirmado = If(p Is Nothing, "", String.Join(",", p.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
         Dim dt As DataTable = __Consulta.Tabla(_db, "SELECT IdFirma FROM " & Tabla & " WHERE Documento=@p0 AND Codigo=@p1 AND Usuario=@p2", documento, codigo, _usuario)
         If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then Return True
         If Not crearSiNoExiste Then Return False

@@ -121,6 +121,7 @@ Partial Public Class Doc
                         End If
                     Next
                 End If
+                Return True
             Catch ex As Exception
                 If FLog IsNot Nothing Then
                     FLog.NuevaLinea("**** ERROR:" & ex.ToString, "")
