@@ -1,5 +1,3 @@
-Imports DevExpress.XtraGrid.Views.Grid
-
 ''' <summary>
 ''' Issue 32 on the price lists (FTarifas), the sales list (FAlbVLista) and the purchase list
 ''' (FAlbCLista): the events, imports, reports, prints and signature no earlier test carried through.
