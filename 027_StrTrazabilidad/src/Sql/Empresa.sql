@@ -2990,7 +2990,10 @@ CREATE TABLE TB_CABFACT (
     CUENTA_ART varchar(20),
     CH_CONTA bit,
     FECHA_CONTA datetime,
-    USUARIO_CONTA varchar(20)
+    USUARIO_CONTA varchar(20),
+    -- Who sent the invoice by e-mail and when (Doc.Fra.EnviarPorEmail, FFrasLista's Enviar por email).
+    EmailUsuario varchar(100),
+    EmailFecha datetime
 );
 
 CREATE TABLE TB_CABFACTC (
@@ -3100,7 +3103,10 @@ CREATE TABLE TB_CABFACTC (
     CUENTA_ART varchar(20),
     CH_CONTA bit,
     FECHA_CONTA datetime,
-    USUARIO_CONTA varchar(20)
+    USUARIO_CONTA varchar(20),
+    -- Who sent the invoice by e-mail and when (Doc.Fra.EnviarPorEmail, FFrasLista's Enviar por email).
+    EmailUsuario varchar(100),
+    EmailFecha datetime
 );
 
 CREATE TABLE TB_CABLIQ (
