@@ -137,14 +137,7 @@ Public Class DepositoTests
         Using b As New Base027
             ' Workstation 001's TCP label printer, on a port of this test.
             Dim impresora As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-            impresora.Start()
-            b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='" & DirectCast(impresora.LocalEndpoint, Net.IPEndPoint).Port & "' WHERE Puesto='001'")
-            b.ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(0)
-            Dim recibido = Threading.Tasks.Task.Run(Function()
-                                                        Using c = impresora.AcceptTcpClient(), r As New IO.StreamReader(c.GetStream())
-                                                            Return r.ReadToEnd()
-                                                        End Using
-                                                    End Function)
+            Dim recibido = Etiquetadora(b, impresora)
             ' INICIAR:ETIQUETAS › Nuevo: the label G1, a main (generic) one, in 028's label window.
             b.Dialogos.Acciones("FEtiquetas") = Sub(f)
                                                     Base027.Clic(DirectCast(Base027.Ctl(f, "Barra"), Control).Controls.Cast(Of Control).First(Function(c) c.Text = "Nuevo"))

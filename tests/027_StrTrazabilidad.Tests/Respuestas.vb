@@ -172,6 +172,18 @@ Public Module Respuestas
         Return l
     End Function
 
+    ' Workstation 001's TCP label printer, started on a port of the test: what one connection sends.
+    Public Function Etiquetadora(b As Base027, impresora As Net.Sockets.TcpListener) As Threading.Tasks.Task(Of String)
+        impresora.Start()
+        b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='" & DirectCast(impresora.LocalEndpoint, Net.IPEndPoint).Port & "' WHERE Puesto='001'")
+        b.ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(0)
+        Return Threading.Tasks.Task.Run(Function()
+                                            Using c = impresora.AcceptTcpClient(), r As New IO.StreamReader(c.GetStream())
+                                                Return r.ReadToEnd()
+                                            End Using
+                                        End Function)
+    End Function
+
     ' A report of one section on a table (alias C) showing one field.
     Public Sub Informe(b As Base027, codigo As String, tabla As String, campo As String)
         Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
