@@ -112,6 +112,7 @@ Public Class BotonesVacuno4Tests
                 b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='9100' WHERE Puesto='001'")
                 b.ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(0)
                 b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE CodTercero LIKE 'H44%'")
+                b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero LIKE 'H44%')")
             End Try
         End Using
     End Sub
@@ -157,6 +158,7 @@ Public Class BotonesVacuno4Tests
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
             b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE Id=" & id)
+            b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero LIKE 'H44%')")
             Assert.True({"Decomisos|H44:2", "6", "ES44X|ES44X", "H44|Raza 44", "H|Hembra"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
@@ -186,6 +188,7 @@ Public Class BotonesVacuno4Tests
             Assert.Equal(3, seleccion)
             Assert.True(IO.File.Exists(layout), layout)
             b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE Id=" & id)
+            b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero LIKE 'H44%')")
         End Using
     End Sub
 

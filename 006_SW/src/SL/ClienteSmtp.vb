@@ -10,7 +10,10 @@ Namespace SL
         Public Function NuevoClienteSmtp(Optional servidor As String = "", Optional puerto As Integer = 0) As SmtpClient
             Dim c As SmtpClient = If(String.IsNullOrWhiteSpace(servidor), New SmtpClient, New SmtpClient(servidor.Trim))
             If puerto > 0 Then c.Port = puerto
-            Dim cfg = TryCast(Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), Net.Configuration.SmtpSection)
+            ' Read from the program's .config file itself each time (a section cached by the runtime may
+            ' come from another file once a configuration has been saved and refreshed).
+            Dim mapa As New Configuration.ExeConfigurationFileMap With {.ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}
+            Dim cfg = TryCast(Configuration.ConfigurationManager.OpenMappedExeConfiguration(mapa, Configuration.ConfigurationUserLevel.None).GetSection("system.net/mailSettings/smtp"), Net.Configuration.SmtpSection)
             If cfg IsNot Nothing AndAlso cfg.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then
                 c.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory
                 c.PickupDirectoryLocation = cfg.SpecifiedPickupDirectory.PickupDirectoryLocation
