@@ -123,6 +123,29 @@ Public Class EnlacesFacturasTests
         End Using
     End Sub
 
+    ' The boxes of the Filtros frame keep the invoices whose column holds the value typed: the
+    ' payment method, and the number from/to ("from" alone is also the "to").
+    <Fact>
+    Public Sub FiltrosFormaPagoYNumero()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = ListaFacturas(b, "CFIP", Nothing, fra)
+            Dim g = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
+            Dim filas = Function(caja As String, valor As String)
+                            DirectCast(Base027.Ctl(l, caja), TextBox).Text = valor
+                            Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+                            Return g.RowCount
+                        End Function
+            b.Sql("UPDATE TB_CABFACT SET FORMA_COBRO_PREV='FPX' WHERE COD_FACTURA='" & fra & "'")
+            Assert.Equal({1, 0, 1}, {filas("TFormaPago", "FPX"), filas("TFormaPago", "FPY"), filas("TFormaPago", "")})
+            Dim n = CInt(b.Valor("SELECT NUMERO FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Dim desde = DirectCast(Base027.Ctl(l, "TNumero_0"), TextBox)
+            desde.Text = CStr(n + 1)
+            Base027.Llamar(l, "TNumero_0_Leave", desde, EventArgs.Empty)
+            Assert.Equal({0, 1}, {filas("TNumero_1", CStr(n + 3)), filas("TNumero_0", CStr(n - 1))})
+        End Using
+    End Sub
+
     ' The links panel, opened as its collapse button does, shows the links of the invoice in focus.
     <Fact>
     Public Sub PanelDeVinculos_MuestraLosDeLaFacturaActual()

@@ -51,6 +51,16 @@ Namespace StrTrazabilidad
                 Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "EJERCICIO", TEjercicio.Text, False, False, ";")
                 Sql &= _Sesion.Db.SQL.CondicionFechas("FECHA", TFecha_0.Text, TFecha_1.Text, True, False)
                 Sql &= _Sesion.Db.SQL.CondicionFechas("VENCIMIENTO_PREV", TFVencIni.Text, TFVencFin.Text, True, False)
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "NUMERO", Rango(TNumero_0.Text, TNumero_1.Text), False, True, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "NUMEROD", Rango(TNumeroD_0.Text, TNumeroD_1.Text), False, True, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "BASE_DIV", Rango(TImporte_0.Text, TImporte_1.Text), False, True, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "TOTAL_DIV", Rango(TImporteTotalDesde.Text, TImporteTotalHasta.Text), False, True, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "REF_TERCERO", TRefTercero.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "FORMA_COBRO_PREV", TFormaPago.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "MEDIO_COBRO_PREV", TMedioPago.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "AGENTE", TAgente.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "AGENCIA", TAgencia.Text, False, False, ";")
+                Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("", "USU_CREA", TUsuario.Text, False, False, ";")
                 Select Case CoEstado.SelectedIndex
                     Case 1 : Sql &= " AND ESTADO='P'"
                     Case 2 : Sql &= " AND ESTADO='D'"
@@ -71,6 +81,12 @@ Namespace StrTrazabilidad
             Catch ex As Exception
                 MostrarError(ex, "")
             End Try
+        End Function
+
+        ' A from/to pair as the "a-b" range of DimeFiltroSucesivo; one end alone is that value.
+        Private Function Rango(Desde As String, Hasta As String) As String
+            If Desde = "" OrElse Hasta = "" Then Return Desde & Hasta
+            Return Desde & "-" & Hasta
         End Function
 
         Private Function Actual() As String
