@@ -151,4 +151,34 @@ Public Class BotonesFacturas3Tests
         End Using
     End Sub
 
+    ' Exportar facturas with FraVCodExport a transfer code (no "+", "-" or "*") runs that transfer
+    ' (FTraspasos) with the invoice as ~V1~: its lines copy the invoice's header fields into EMP2's
+    ' TB_CABFACT, and the invoice is marked exported.
+    <Fact>
+    Public Sub Lista_ExportarFacturasPorTraspaso()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = ListaFacturas(b, "HL1", Nothing, fra)
+            b.Empresa2()
+            Dim db = b.ST.Core.dbE
+            b.Sql("DELETE FROM TB_TRASPASOS WHERE CODIGO='HLT'")
+            b.Sql("DELETE FROM TB_TRASPASO_LIN WHERE CODIGO='HLT'")
+            db.NuevoRegistro("TB_TRASPASOS", {"CODIGO", "VARIABLE1"}, {"HLT", "Factura"})
+            ' The query is split over SQL1..SQL3; the later lines keep its query and table.
+            db.NuevoRegistro("TB_TRASPASO_LIN", {"CODIGO", "LINEA", "SQL1", "SQL2", "SQL3", "CAMPO_ORIGEN", "TABLA_DESTINO", "CAMPO_DESTINO"},
+                             {"HLT", 1, "SELECT COD_FACTURA,COD_TERCERO,TOTAL_DIV ", "FROM TB_CABFACT ", "WHERE COD_FACTURA='~V1~'", "COD_FACTURA", "Empresa2..TB_CABFACT", "COD_FACTURA"})
+            db.NuevoRegistro("TB_TRASPASO_LIN", {"CODIGO", "LINEA", "CAMPO_ORIGEN", "CAMPO_DESTINO"}, {"HLT", 2, "COD_TERCERO", "COD_TERCERO"})
+            db.NuevoRegistro("TB_TRASPASO_LIN", {"CODIGO", "LINEA", "CAMPO_ORIGEN", "CAMPO_DESTINO"}, {"HLT", 3, "TOTAL_DIV", "TOTAL_DIV"})
+            Parametros(b, {"FraVCodExport", "HLT"})
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "ExportarFacturasMenuItem"))
+            Parametros(b, {"FraVCodExport", Nothing})
+            Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            ' The 22-character invoice code is cut to the destination column's varchar(20).
+            Assert.Equal(fra.Substring(0, 20) & "|HL1|6.05", SL.__DB.__A_Texto(e2.DimeValorCampo("SELECT COD_FACTURA+'|'+COD_TERCERO+'|'+CAST(TOTAL_DIV AS VARCHAR) FROM TB_CABFACT")))
+            e2.Conexion.Close()
+            Assert.NotEqual("", b.Valor("SELECT FECHA_EXP FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            b.Empresa2(False)
+        End Using
+    End Sub
+
 End Class

@@ -5671,7 +5671,16 @@ CREATE TABLE TB_TRASPASOS (
 );
 
 CREATE TABLE TB_TRASPASO_LIN (
-    CODIGO varchar(20)
+    CODIGO varchar(20),
+    LINEA int,
+    SQL1 varchar(255),
+    SQL2 varchar(255),
+    SQL3 varchar(255),
+    CAMPO_ORIGEN varchar(50),
+    TABLA_DESTINO varchar(50),
+    CAMPO_DESTINO varchar(50),
+    SUSTITUCION varchar(255),
+    FORMATO varchar(50)
 );
 
 CREATE TABLE TB_UD_TERCERO (
