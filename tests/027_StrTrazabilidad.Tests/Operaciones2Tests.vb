@@ -56,4 +56,51 @@ Public Class Operaciones2Tests
         End Using
     End Sub
 
+    ' Recepción › Rec. una expedición de otra delegación: a closed shipment of company EMP2 (Empresa2,
+    ' made from the shipped schema) to this company as its customer (Cliente_EMP2) is chosen and
+    ' imported as a purchase note of the supplier CodPro_EMP2 names: its line under our code for
+    ' EMP2's article (an alternative code of Articulos for EMP2), and its packing-list element now
+    ' stock of that note in the UbicacionMP location.
+    <Fact>
+    Public Sub Recepcion_ExpedicionDeOtraDelegacion_CreaElAlbaranDeCompraYSuStock()
+        Using b As New Base027
+            b.Empresa2()
+            Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            e2.EjecutarSql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE) VALUES ('H4MR', 'Lomo remoto')", False)
+            e2.EjecutarSql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, SIGES_CDSERIE, SIGES_CDNUMERO, COD_TERCERO, NOMBRE_TERCERO, FECHA_ENTREGA, FECHA_CIERRE, TOTAL_UDS, TOTAL_KGS) VALUES ('H4MV1', 'V', '1', 'H4MC', 'Delegacion 1', GETDATE(), GETDATE(), 2, 20.5)", False)
+            e2.EjecutarSql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, CONCEPTO, DESCRIPCION, UD_REAL, KG_REAL, Precio) VALUES ('H4MV1', 1, 'H4MR', 'Lomo', 'Lomo remoto', 2, 20.5, 3)", False)
+            e2.EjecutarSql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, COD_PEDIDO_VENTA, LIN_PEDIDO, Cantidad, LoteOrigen, COD_UBICACION) VALUES ('H4ME1', 'H4MR', 'H4MV1', 1, 20.5, 'L4M', 'EXP')", False)
+            e2.Conexion.Close()
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H4P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('H4P', 'Delegaciones', 'P', 'H4')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H4MP'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H4MP', 'Delegacion 2', 'H4P', 'A')")
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='H4ML'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE, TIPO_PRECIO) VALUES ('H4ML', 'Lomo', 0)")
+            b.Sql("DELETE FROM UT_CodigosAlternativos WHERE CodigoOrigen='H4ML'")
+            b.Sql("INSERT INTO UT_CodigosAlternativos (Maestro, Tipo, CodigoOrigen, CodigoAlternativo) VALUES ('Articulos', 'EMP2', 'H4ML', 'H4MR')")
+            b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC' AND Serie='H4'")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'H4', 'EMP1', '01', '9999', 0, 0, 1)")
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='H4ME1'")
+            Parametros(b, {"CodPro_EMP2", "H4MP"}, {"TipoPro_EMP2", "H4P"}, {"Cliente_EMP2", "H4MC"}, {"UbicacionMP", "H4U"})
+            Dim op = b.Mostrar(New StrTrazabilidad.FrmOperaciones(b.ST.Core))
+            b.Dialogos.Acciones("FEmpresaSeleccionar") = Sub(d)
+                                                             CerradorDialogos.Todos(d).OfType(Of ListView).First.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "EMP2").Selected = True
+                                                             Base027.Clic(d.AcceptButton)
+                                                         End Sub
+            ElegirEnLista(b, "H4MV1")
+            ' Yes to "¿Está seguro de que desea importar el albarán H4MV1?".
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(op, "BRecExpedicionDeOtraDelegacion"))
+            Base027.Pausa()
+            op.Close()
+            Parametros(b, {"CodPro_EMP2", Nothing}, {"TipoPro_EMP2", Nothing}, {"Cliente_EMP2", Nothing}, {"UbicacionMP", Nothing})
+            b.Empresa2(False)
+            Dim cod = b.Valor("SELECT COD_PEDIDO FROM TB_ALBC_CAB WHERE COD_TERCERO='H4MP' AND TIPO_TERCERO='H4P'")
+            Assert.True(cod <> "", String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("H4ML 20.5", b.Valor("SELECT COD_ARTICULO FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'") & " " & Val(b.Valor("SELECT KG_REAL FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'")))
+            Assert.Equal(cod & " H4U Recepcion H4MP", b.Valor("SELECT CodPedidoCompra+' '+COD_UBICACION+' '+ORIGEN+' '+PROVEEDOR FROM ELEM_RECEPCION WHERE ID='H4ME1' AND COD_PEDIDO_VENTA IS NULL"))
+        End Using
+    End Sub
+
 End Class

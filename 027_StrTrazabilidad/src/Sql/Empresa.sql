@@ -5757,6 +5757,21 @@ CREATE TABLE UBICACION (
     PRIMARY KEY (Cod_Ubicacion)
 );
 
+CREATE TABLE UT_CodigosAlternativos (
+    IdCodigo int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Maestro varchar(100),
+    Tipo varchar(50),
+    CodigoOrigen varchar(100),
+    CodigoAlternativo varchar(100),
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
 CREATE TABLE UT_Fichas (
     Ficha varchar(20) NOT NULL,
     Nombre varchar(100),
