@@ -173,8 +173,7 @@ Public Class BotonesFacturas3Tests
             Todas(l) : Base027.Clic(Base027.Ctl(l, "ExportarFacturasMenuItem"))
             Parametros(b, {"FraVCodExport", Nothing})
             Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
-            ' The 22-character invoice code is cut to the destination column's varchar(20).
-            Assert.Equal(fra.Substring(0, 20) & "|HL1|6.05", SL.__DB.__A_Texto(e2.DimeValorCampo("SELECT COD_FACTURA+'|'+COD_TERCERO+'|'+CAST(TOTAL_DIV AS VARCHAR) FROM TB_CABFACT")))
+            Assert.Equal(fra & "|HL1|6.05", SL.__DB.__A_Texto(e2.DimeValorCampo("SELECT COD_FACTURA+'|'+COD_TERCERO+'|'+CAST(TOTAL_DIV AS VARCHAR) FROM TB_CABFACT")))
             e2.Conexion.Close()
             Assert.NotEqual("", b.Valor("SELECT FECHA_EXP FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             b.Empresa2(False)

@@ -2385,7 +2385,7 @@ CREATE TABLE TB_ALBC_CAB (
     RegIva varchar(50),
     DIVISA varchar(5),
     Nombre varchar(100),
-    COD_FRA varchar(20),
+    COD_FRA varchar(50),
     Fecha_Conform datetime,
     CONFORMADO_POR varchar(50),
     Empresa varchar(20),
@@ -2877,7 +2877,7 @@ CREATE TABLE TB_BIZERBA_EQUIV (
 );
 
 CREATE TABLE TB_CABFACT (
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     COD_TERCERO varchar(20),
     TOTAL_DIV decimal(18,4),
     TIPO_TERCERO varchar(20),
@@ -2998,7 +2998,7 @@ CREATE TABLE TB_CABFACT (
 
 CREATE TABLE TB_CABFACTC (
     P_DESC1 decimal(18,4),
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     FORMA_COBRO_PREV varchar(50),
     COD_TERCERO varchar(20),
     -- What the invoice code reads and writes (header, lines, VAT summary).
@@ -3377,7 +3377,7 @@ CREATE TABLE TB_CLASIFICACION (
 );
 
 CREATE TABLE TB_COBROS (
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     ID_COBRO varchar(20),
     Empresa varchar(20),
     DELEGACION varchar(10),
@@ -4142,7 +4142,7 @@ CREATE TABLE TB_KJ_DESTINOS_GRUPOS (
 );
 
 CREATE TABLE TB_LINFACT (
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     ALBARAN varchar(50),
     NUM_LINEA int,
     -- What the invoice code reads and writes (header, lines, VAT summary).
@@ -4208,7 +4208,7 @@ CREATE TABLE TB_LINFACT (
 
 CREATE TABLE TB_LINFACTC (
     NUM_LINEA int,
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     -- What the invoice code reads and writes (header, lines, VAT summary).
     ALBARAN varchar(100),
     BASE_EUR decimal(18,4),
@@ -4372,7 +4372,7 @@ CREATE TABLE TB_MAQ_PARTIDAS (
     partida varchar(50),
     COD_LIQ varchar(20),
     COD_CENTRO varchar(20),
-    COD_FRA varchar(20),
+    COD_FRA varchar(50),
     N_COCHINOS int,
     TIPO_TERCERO varchar(20),
     granja varchar(50),
@@ -4685,7 +4685,7 @@ CREATE TABLE TB_PEDIDOS (
     FechaSincroSGI datetime,
     FechaSincroROSS datetime,
     REF_PED_CLIENTE varchar(50),
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     ANULADO_POR varchar(50),
     SIGES_CDEJERCI varchar(50),
     FECHA_ENTREGA datetime,
@@ -4985,7 +4985,7 @@ CREATE TABLE TB_P_VERDE_LIN (
 );
 
 CREATE TABLE TB_RESFACT (
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     -- What the invoice code reads and writes (header, lines, VAT summary).
     BASE_DIV decimal(18,4),
     BASE_EUR decimal(18,4),
@@ -5061,7 +5061,7 @@ CREATE TABLE TB_RESFACTC (
 
 -- The details of an invoice line (Doc.Fra.GrabarDetallesLinea), sales and purchases.
 CREATE TABLE TB_FACT_OBS (
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     NUM_LINEA int,
     LINEA int,
     CODIGO varchar(20),
@@ -5074,7 +5074,7 @@ CREATE TABLE TB_FACT_OBS (
 );
 
 CREATE TABLE TB_FACTC_OBS (
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     NUM_LINEA int,
     LINEA int,
     CODIGO varchar(20),
@@ -5089,7 +5089,7 @@ CREATE TABLE TB_FACTC_OBS (
 -- The due dates (instalments) of the sales and purchase invoices (Doc.Fra: Vencimientos, Calcular,
 -- ActualizarCobrosPtes; FFraVencimiento).
 CREATE TABLE TB_FRAV_VENC (
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     LINEA int,
     VENCIMIENTO datetime,
     FECHA datetime,
@@ -5102,7 +5102,7 @@ CREATE TABLE TB_FRAV_VENC (
 );
 
 CREATE TABLE TB_FRAC_VENC (
-    COD_FACTURA varchar(20),
+    COD_FACTURA varchar(50),
     LINEA int,
     VENCIMIENTO datetime,
     FECHA datetime,
