@@ -12,9 +12,13 @@ End Class
 
 Partial Public Class __CodigosAlternativos
 
-    ''' <summary>With inversa our code for another system's code (CodigoOrigen); without, the other system's code for ours (CodigoAlternativo).</summary>
-    Public Function DimeEquivalenciaInversa(maestro As String, tipo As String, codigo As String, inversa As Boolean) As String
-        Return If(inversa, CodigoOrigen(maestro, tipo, codigo), CodigoAlternativo(maestro, tipo, codigo))
+    ''' <summary>
+    ''' Our code for another system's code (CodigoOrigen). The last argument does not turn the
+    ''' direction: 027's import of another branch's shipment passes True for the note's lines and
+    ''' False for its packing list, and takes both results as our article.
+    ''' </summary>
+    Public Function DimeEquivalenciaInversa(maestro As String, tipo As String, codigo As String, opcion As Boolean) As String
+        Return CodigoOrigen(maestro, tipo, codigo)
     End Function
 
 End Class

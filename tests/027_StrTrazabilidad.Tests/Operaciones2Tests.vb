@@ -60,7 +60,7 @@ Public Class Operaciones2Tests
     ' made from the shipped schema) to this company as its customer (Cliente_EMP2) is chosen and
     ' imported as a purchase note of the supplier CodPro_EMP2 names: its line under our code for
     ' EMP2's article (an alternative code of Articulos for EMP2), and its packing-list element now
-    ' stock of that note in the UbicacionMP location.
+    ' stock of that note in the UbicacionMP location, under our code as well.
     <Fact>
     Public Sub Recepcion_ExpedicionDeOtraDelegacion_CreaElAlbaranDeCompraYSuStock()
         Using b As New Base027
@@ -99,7 +99,7 @@ Public Class Operaciones2Tests
             Dim cod = b.Valor("SELECT COD_PEDIDO FROM TB_ALBC_CAB WHERE COD_TERCERO='H4MP' AND TIPO_TERCERO='H4P'")
             Assert.True(cod <> "", String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("H4ML 20.5", b.Valor("SELECT COD_ARTICULO FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'") & " " & Val(b.Valor("SELECT KG_REAL FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'")))
-            Assert.Equal(cod & " H4U Recepcion H4MP", b.Valor("SELECT CodPedidoCompra+' '+COD_UBICACION+' '+ORIGEN+' '+PROVEEDOR FROM ELEM_RECEPCION WHERE ID='H4ME1' AND COD_PEDIDO_VENTA IS NULL"))
+            Assert.Equal(cod & " H4U Recepcion H4MP H4ML", b.Valor("SELECT CodPedidoCompra+' '+COD_UBICACION+' '+ORIGEN+' '+PROVEEDOR+' '+COD_ARTICULO FROM ELEM_RECEPCION WHERE ID='H4ME1' AND COD_PEDIDO_VENTA IS NULL"))
         End Using
     End Sub
 
