@@ -12,7 +12,7 @@ Public Class FMain
         Try
             If StrDb Is Nothing Then ClSincro.LeerConfiguracion(StrDb)
             If StrDb Is Nothing OrElse Not StrDb.Conectar Then StrDb = SW.__DB.__WPantalla_SeleccionarCnx()
-            If StrDb Is Nothing Then Close() Else Cargar()
+            If StrDb Is Nothing Then BeginInvoke(New MethodInvoker(AddressOf Close)) Else Cargar()   ' closed once shown: Close within Load fails in Mono's MDI manager
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
         End Try

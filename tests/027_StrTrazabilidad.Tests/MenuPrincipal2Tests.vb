@@ -88,4 +88,48 @@ Public Class MenuPrincipal2Tests
         End Using
     End Sub
 
+    ' Administrador › StrSincro: Cancelar in the connection chooser leaves no window and no error;
+    ' with the company's database chosen the window opens on its templates, and Ejecutar runs the
+    ' one selected: template HN1 copies workstation 001's scales into EMP2.
+    <Fact>
+    Public Sub StrSincro_CancelarYEjecutarPlantilla()
+        Using b As New Base027
+            b.Empresa2()
+            Dim db = b.ST.Core.dbE
+            Assert.True(StrSincro.ClSincro.ComprobarEstructura(db))
+            For Each t In {"ZS_SINCRO_CAB", "ZS_SINCRO_SECC", "ZS_SINCRO_OBJ"}
+                b.Sql("DELETE FROM " & t & " WHERE CODIGO='HN1'")
+            Next
+            db.NuevoRegistro("ZS_SINCRO_CAB", {"CODIGO", "NOMBRE", "CONEX_TIPO", "DEST_TIPO", "DEST_CADENA", "COMPROBAR_EXISTE", "DUPL_REEMPLAZAR"},
+                             {"HN1", "Básculas a EMP2", 0, 1, "server=(local);database=Empresa2", True, True})
+            db.NuevoRegistro("ZS_SINCRO_SECC", {"CODIGO", "SECCION", "NOMBRE", "ORDEN", "TIPO", "CAMPOS1", "TABLAS", "TABLA_DESTINO", "TIPO_DATOS", "CAMPOS_CLAVE_OR", "CAMPOS_CLAVE_DS"},
+                             {"HN1", 1, "Básculas", 1, "N", "Puesto,Bascula,Nombre,TIPO_BASCULA", "TB_BASCULAS", "TB_BASCULAS", "L", "Puesto,Bascula", "Puesto,Bascula"})
+            db.NuevoRegistro("ZS_SINCRO_OBJ", {"CODIGO", "SECCION", "OBJETO", "ORDEN", "CAMPO_ORIGEN", "TIPO"}, {"HN1", 1, 1, 1, "*", "C"})
+            Dim strDb = GetType(StrSincro.ClSincro).Assembly.GetType("StrSincro.ModGlobal").GetField("StrDb")
+            strDb.SetValue(Nothing, Nothing)
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "IniciarStrSincroMenu"))
+            Base027.Pausa()
+            Assert.Empty(m.MdiChildren.OfType(Of StrSincro.FMain))
+            b.Dialogos.Acciones("FDbSeleccionarCnx") = Sub(w)
+                                                           DirectCast(Base027.Ctl(w, "TCadena"), Control).Text = "server=(local);database=Empresa1"
+                                                           Base027.Clic(Base027.Ctl(w, "BAceptar"))
+                                                       End Sub
+            Base027.Clic(Base027.Ctl(m, "IniciarStrSincroMenu"))
+            Base027.Pausa()
+            Dim s = m.MdiChildren.OfType(Of StrSincro.FMain).Single
+            Base027.Llamar(s, "Seleccionar", "HN1")
+            DirectCast(Base027.Ctl(s, "TCondicion"), Control).Text = "Puesto='001'"
+            Base027.Clic(Base027.Ctl(s, "BEjecutar"))
+            Assert.Equal("Plantilla HN1: ejecutada", DirectCast(Base027.Ctl(s, "ListaLog"), ListBox).Items.Cast(Of String).Last)
+            Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            Dim basculas = "SELECT GROUP_CONCAT(Nombre) FROM (SELECT Nombre FROM TB_BASCULAS WHERE Puesto='001' ORDER BY Bascula)"
+            Assert.NotEqual("", b.Valor(basculas))
+            Assert.Equal(b.Valor(basculas), SL.__DB.__A_Texto(e2.DimeValorCampo(basculas)))
+            e2.Conexion.Close()
+            strDb.SetValue(Nothing, Nothing)
+            b.Empresa2(False)
+        End Using
+    End Sub
+
 End Class
