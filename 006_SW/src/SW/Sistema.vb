@@ -24,7 +24,7 @@ Public Module Funciones
             If carpeta <> "" Then psi.WorkingDirectory = carpeta
             If verbo <> "" AndAlso verbo <> "open" Then psi.Verb = verbo
             If Environment.OSVersion.Platform = PlatformID.Unix AndAlso archivo.EndsWith(".exe", StringComparison.OrdinalIgnoreCase) AndAlso File.Exists(archivo) Then
-                psi = New ProcessStartInfo("mono", """" & archivo & """ " & argumentos) With {.UseShellExecute = False}
+                psi = New ProcessStartInfo("mono", """" & archivo.Replace("\"c, Path.DirectorySeparatorChar) & """ " & argumentos) With {.UseShellExecute = False}
                 If carpeta <> "" Then psi.WorkingDirectory = carpeta
             End If
             Dim p = Process.Start(psi)
