@@ -311,4 +311,14 @@ Public Class MenuTests
         End Using
     End Sub
 
+    ' ? › Ayuda looks for the program's help PDF in its folder and names it when it is missing.
+    <Fact>
+    Public Sub Ayuda_PdfDelPrograma()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(f.AyudaMenuItem)
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.EndsWith("No existe el archivo: " & IO.Path.Combine(Application.StartupPath, "StrTrazabilidad.pdf")))
+        End Using
+    End Sub
+
 End Class

@@ -304,6 +304,16 @@ Partial Public Class FMain
         End Try
     End Sub
 
+    ''' <summary>? › Ayuda: the program's help PDF in its folder, as the articles list opens its own.</summary>
+    Private Sub AyudaMenuItem_Click(sender As Object, e As EventArgs) Handles AyudaMenuItem.Click
+        Dim ArchivoPdf As String = IO.Path.Combine(Application.StartupPath, My.Application.Info.AssemblyName & ".pdf")
+        If System.IO.File.Exists(ArchivoPdf) Then
+            SW.Sistema.EjecutarArchivo(ArchivoPdf)
+        Else
+            MsgBox("No existe el archivo: " & ArchivoPdf)
+        End If
+    End Sub
+
     Private Sub DepoConceptosMenuItem_Click(sender As Object, e As EventArgs) Handles DepoConceptosMenuItem.Click
         StrT.Doc.Depo.PantallaDefinirConceptos()
     End Sub
