@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Issue 32 on the invoice list (FFrasLista) and the invoice (FFra): the joined items that no test
-''' clicked, on a sales invoice made from a closed delivery note.
+''' clicked, on a sales invoice made from a closed delivery note; and a new sales invoice saved in
+''' the document window (FDoc) that FMain's Nueva factura opens.
 ''' </summary>
 Public Class BotonesFacturas3Tests
 
@@ -177,6 +178,48 @@ Public Class BotonesFacturas3Tests
             e2.Conexion.Close()
             Assert.NotEqual("", b.Valor("SELECT FECHA_EXP FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
             b.Empresa2(False)
+        End Using
+    End Sub
+
+    ' Ventas › Facturas › Nueva factura opens the new document's window (FDoc) as a sales invoice:
+    ' customer HP1 and one line of article HPA (2 units at 10 per unit, VAT G), saved with F3, make
+    ' a numbered invoice of the customer's series with its line and totals (24.20 with VAT).
+    <Fact>
+    Public Sub NuevaFactura_FDocGrabaLaFacturaDeVenta()
+        Using b As New Base027
+            If b.Valor("SELECT COUNT(*) FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='C'") = "0" Then b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo) VALUES ('C', 'Clientes', 'CLIENTE')")
+            If b.Valor("SELECT COUNT(*) FROM D_Tipos_Iva WHERE TipIva='G'") = "0" Then b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('G', 'General', 21, 5.2)")
+            If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE TIPO='FPV' AND SERIE='MM'") = "0" Then b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('FPV', 'EMP1', '01', '9999', 'MM', 0)")
+            For Each t In {"TB_LINFACT", "TB_RESFACT"}
+                b.Sql("DELETE FROM " & t & " WHERE COD_FACTURA IN (SELECT COD_FACTURA FROM TB_CABFACT WHERE COD_TERCERO='HP1')")
+            Next
+            b.Sql("DELETE FROM TB_CABFACT WHERE COD_TERCERO='HP1'")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='HP1'")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='HP1'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION, REGIVAVENTA, SERIE_FRAV) VALUES ('HP1', 'Cliente HP1', 'C', 'A', 'VNAC', 'MM')")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO, COD_CENTRO, COD_TIPO, Nombre) VALUES ('HP1', '0', 'C', 'Central')")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='HPA'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TipoIvaVenta, TipoIvaCompra, TIPO_PRECIO) VALUES ('HPA', 'Lomo HP', 'G', 'G', 1)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim codigo = "", titulo = ""
+            b.Dialogos.Acciones("FDoc") = Sub(f)
+                                              titulo = f.Text
+                                              DirectCast(Base027.Ctl(f, "TTercero"), Control).Text = "HP1"
+                                              DirectCast(Base027.Ctl(f, "TCentro"), Control).Text = "0"
+                                              Dim g = DirectCast(Base027.Ctl(f, "StrGrLineas"), StrControles.StrGrid).StrGr
+                                              Dim i = g.Rows.Add()
+                                              g.Rows(i).Cells(3).Value = "HPA" : g.Rows(i).Cells(8).Value = 2 : g.Rows(i).Cells(10).Value = 12
+                                              g.Rows(i).Cells(11).Value = 1 : g.Rows(i).Cells(14).Value = 10
+                                              Base027.Llamar(f, "FDoc_KeyDown", f, New KeyEventArgs(Keys.F3))
+                                              codigo = Texto(f, "LId")
+                                              f.Close()
+                                          End Sub
+            Base027.Clic(Base027.Ctl(m, "VentasFraNuevo"))
+            Base027.Pausa()
+            Assert.Equal("Factura a cliente", titulo)
+            Assert.StartsWith("EMP1~01~" & Today.Year & "~MM~", codigo)
+            Assert.Equal(codigo & "|HP1|MM|20|4.2|24.2", b.Valor("SELECT COD_FACTURA+'|'+COD_TERCERO+'|'+SERIE+'|'+CAST(BASE_DIV AS VARCHAR)+'|'+CAST(IVA_DIV AS VARCHAR)+'|'+CAST(TOTAL_DIV AS VARCHAR) FROM TB_CABFACT WHERE COD_TERCERO='HP1'"))
+            Assert.Equal("1|HPA|Lomo HP|2|12|10|20|21", b.Valor("SELECT CAST(NUM_LINEA AS VARCHAR)+'|'+CODIGO+'|'+CONCEPTO+'|'+CAST(UD AS VARCHAR)+'|'+CAST(KG AS VARCHAR)+'|'+CAST(PRECIO_DIVISA AS VARCHAR)+'|'+CAST(BASE_EUR AS VARCHAR)+'|'+CAST(P_IVA AS VARCHAR) FROM TB_LINFACT WHERE COD_FACTURA='" & codigo & "'"))
         End Using
     End Sub
 

@@ -12,8 +12,9 @@ Partial Public Class FDoc
     Private Sub FDoc_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             _Rellenando = True
-            _EsCompra = (z_Doc.Tipo = Doc.TiposDocumentos.OfeC)
-            _NombreTipoDocumento = If(_EsCompra, "Oferta de proveedor", "Oferta a cliente")
+            _EsFra = (z_Doc.Tipo = Doc.TiposDocumentos.FraV OrElse z_Doc.Tipo = Doc.TiposDocumentos.FraC)
+            _EsCompra = (z_Doc.Tipo = Doc.TiposDocumentos.OfeC OrElse z_Doc.Tipo = Doc.TiposDocumentos.FraC)
+            _NombreTipoDocumento = If(_EsFra, If(_EsCompra, "Factura de proveedor", "Factura a cliente"), If(_EsCompra, "Oferta de proveedor", "Oferta a cliente"))
             Text = _NombreTipoDocumento
             TSB_Grabar.Visible = True
 
@@ -65,21 +66,29 @@ Partial Public Class FDoc
         End Try
     End Sub
 
+    Private _EsFra As Boolean
+
     ''' <summary>
     ''' Saves the header and then each line of the grid that has an article or a concept. Returns
-    ''' False, after a message, when the header or a line is refused.
+    ''' False, after a message, when the header or a line is refused. An invoice (FraV/FraC) is
+    ''' numbered and saved once through Doc.Fra (header, then its new lines, then its totals), as
+    ''' the invoice screen saves one; its code goes into z_Doc.sId.
     ''' </summary>
     Private Function Grabar() As Boolean
         Try
             StrGrLineas.StrGr.EndEdit()
             Dim RespError As String = ""
             Dim TipoTercero As String = StrT.Datos.Terceros.DimeTipoTercero(_EsCompra, TTercero.Text, TCentro.Text)
-            If Not z_Doc.GrabarCabecera(_EsCompra, CDate(TFecha.Text), TipoTercero, TTercero.Text, TCentro.Text, TReferencia.Text,
+            Dim RegIva As String = _ST.Core.Sistema.TiposOperacion.WinCodigoSeleccionado(CoTipoOperacion, False)
+            If _EsFra Then
+                If z_Doc.sId = "" Then z_Doc.sId = Doc.Fra.GrabarCabecera(_EsCompra, "F", CDate(TFecha.Text), "", "", TTercero.Text, TCentro.Text, TipoTercero, "", 0, False, "", RegIvaPredefinido:=RegIva, RefTercero:=TReferencia.Text)
+                If z_Doc.sId = "" Then Return False
+            ElseIf Not z_Doc.GrabarCabecera(_EsCompra, CDate(TFecha.Text), TipoTercero, TTercero.Text, TCentro.Text, TReferencia.Text,
                                         z_Doc.Estado, "", New String() {}, New String() {}, RespError) Then
                 MsgBox("No se ha podido grabar el documento: tercero " & TTercero.Text & vbCrLf & RespError)
                 Return False
             End If
-            LId.Text = z_Doc.Id.ToString
+            LId.Text = If(_EsFra, z_Doc.sId, z_Doc.Id.ToString)
             Dim Orden As Integer = 0
             For Each Fila As System.Windows.Forms.DataGridViewRow In StrGrLineas.StrGr.Rows
                 If Fila.IsNewRow Then Continue For
@@ -88,7 +97,14 @@ Partial Public Class FDoc
                 If T(_ColCodigo) = "" AndAlso T(_ColDescripcion) = "" Then Continue For
                 Orden += 1
                 Dim Linea As Integer = CInt(N(_ColLinea))
-                If Not z_Doc.GrabarLinea(_EsCompra, CDate(TFecha.Text), Linea = 0, Linea, Orden, T(_ColCodigo), T(_ColDescripcion),
+                If _EsFra Then
+                    If Linea <> 0 Then Continue For
+                    Dim TipIva As String = T(_ColTipIva), PIva As Double = 0, PRe As Double = 0
+                    If TipIva <> "" Then _ST.Core.Sistema.TiposOperacion.DimeTipos(CDate(TFecha.Text), RegIva, TipIva, PIva, PRe)
+                    Linea = Orden
+                    If Not Doc.Fra.NuevaLinea(_EsCompra, CDate(TFecha.Text), Doc.DimeTabla(z_Doc.Tipo, "C"), Doc.DimeTabla(z_Doc.Tipo, "L"), z_Doc.sId, Linea, CInt(N(_ColTipoPrecio)), TCentro.Text, CDec(N(_ColUnidades)), N(_ColKg), T(_ColCodigo), T(_ColDescripcion), "", N(_ColPrecio),
+                                              _ST.Core.Empresa.Moneda, 0, 0, 0, 0, TipIva, PIva, PRe, 0, "", Date.MinValue, Date.MinValue, True) Then Return False
+                ElseIf Not z_Doc.GrabarLinea(_EsCompra, CDate(TFecha.Text), Linea = 0, Linea, Orden, T(_ColCodigo), T(_ColDescripcion),
                                          N(_ColUnidades), T(_ColTipoUd), N(_ColKg), CInt(N(_ColTipoPrecio)), N(_ColPrecio),
                                          _ST.Core.Sistema.TiposOperacion.WinCodigoSeleccionado(CoTipoOperacion, False), T(_ColTipIva), New String() {}, New String() {}, RespError) Then
                     If RespError <> "" Then MsgBox("Línea " & Orden.ToString & ": " & RespError)
@@ -97,6 +113,7 @@ Partial Public Class FDoc
                 Fila.Cells(_ColLinea).Value = Linea
                 Fila.Cells(_ColOrden).Value = Orden
             Next
+            If _EsFra Then Doc.Fra.Calcular(_EsCompra, z_Doc.sId, True)
             _HayCambios = False
             Return True
         Catch ex As Exception
