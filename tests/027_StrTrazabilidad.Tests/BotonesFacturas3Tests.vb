@@ -183,7 +183,8 @@ Public Class BotonesFacturas3Tests
 
     ' Ventas › Facturas › Nueva factura opens the new document's window (FDoc) as a sales invoice:
     ' customer HP1 and one line of article HPA (2 units at 10 per unit, VAT G), saved with F3, make
-    ' a numbered invoice of the customer's series with its line and totals (24.20 with VAT).
+    ' a numbered invoice of the customer's series with its line and totals (24.20 with VAT), which
+    ' Calcular shows.
     <Fact>
     Public Sub NuevaFactura_FDocGrabaLaFacturaDeVenta()
         Using b As New Base027
@@ -201,7 +202,7 @@ Public Class BotonesFacturas3Tests
             b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='HPA'")
             b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TipoIvaVenta, TipoIvaCompra, TIPO_PRECIO) VALUES ('HPA', 'Lomo HP', 'G', 'G', 1)")
             Dim m = b.Mostrar(New LorvaRa.FMain)
-            Dim codigo = "", titulo = ""
+            Dim codigo = "", titulo = "", total = ""
             b.Dialogos.Acciones("FDoc") = Sub(f)
                                               titulo = f.Text
                                               DirectCast(Base027.Ctl(f, "TTercero"), Control).Text = "HP1"
@@ -212,12 +213,15 @@ Public Class BotonesFacturas3Tests
                                               g.Rows(i).Cells(11).Value = 1 : g.Rows(i).Cells(14).Value = 10
                                               Base027.Llamar(f, "FDoc_KeyDown", f, New KeyEventArgs(Keys.F3))
                                               codigo = Texto(f, "LId")
+                                              Base027.Clic(Base027.Ctl(f, "TSB_Calcular"))
+                                              total = Texto(f, "LTotalEurCab")
                                               f.Close()
                                           End Sub
             Base027.Clic(Base027.Ctl(m, "VentasFraNuevo"))
             Base027.Pausa()
             Assert.Equal("Factura a cliente", titulo)
             Assert.StartsWith("EMP1~01~" & Today.Year & "~MM~", codigo)
+            Assert.Equal(Format(24.2, "0.00") & " €", total)
             Assert.Equal(codigo & "|HP1|MM|20|4.2|24.2", b.Valor("SELECT COD_FACTURA+'|'+COD_TERCERO+'|'+SERIE+'|'+CAST(BASE_DIV AS VARCHAR)+'|'+CAST(IVA_DIV AS VARCHAR)+'|'+CAST(TOTAL_DIV AS VARCHAR) FROM TB_CABFACT WHERE COD_TERCERO='HP1'"))
             Assert.Equal("1|HPA|Lomo HP|2|12|10|20|21", b.Valor("SELECT CAST(NUM_LINEA AS VARCHAR)+'|'+CODIGO+'|'+CONCEPTO+'|'+CAST(UD AS VARCHAR)+'|'+CAST(KG AS VARCHAR)+'|'+CAST(PRECIO_DIVISA AS VARCHAR)+'|'+CAST(BASE_EUR AS VARCHAR)+'|'+CAST(P_IVA AS VARCHAR) FROM TB_LINFACT WHERE COD_FACTURA='" & codigo & "'"))
         End Using

@@ -292,8 +292,14 @@ Partial Public Class FDoc
         StrT.Informes.Iniciar(If(TST_FormatoImpresion.Text = "(Defecto)", If(_EsCompra, "OFEC", "OFEV"), TST_FormatoImpresion.Text), MdiParent)
     End Sub
 
-    ''' <summary>Calcular saves the offer, works out its lines, VAT summary and totals and shows the totals in euros.</summary>
+    ''' <summary>Calcular saves the offer, works out its lines, VAT summary and totals and shows the totals in euros; an invoice's totals are worked out by its save.</summary>
     Private Sub TSB_Calcular_Click(sender As Object, e As EventArgs) Handles TSB_Calcular.Click
+        If _EsFra Then
+            If Not Grabar() Then Exit Sub
+            Dim V = Function(c As String) Format(SL.__DB.__A_Double(Doc.Fra.DimeValorCampo(_EsCompra, z_Doc.sId, c)), "0.00")
+            LBaseEur.Text = V("BASE_EUR") : LIvaEur.Text = V("IVA_EUR") : LReEur.Text = V("RE_EUR") : LIrpfEur.Text = V("IRPF_EUR") : LTotalEur.Text = V("TOTAL_EUR")
+            Exit Sub
+        End If
         If Not Grabar() OrElse Not z_Doc.Calcular() Then Exit Sub
         LBaseEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpBaseEur", "", True)), "0.00")
         LIvaEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpIvaEur")), "0.00")
