@@ -56,16 +56,7 @@ Public Class BotonesVarios7Tests
             Assert.NotEqual("", v("EDI_FECHA"))
             ' Exportar facturas through the StrSincro route ("+").
             b.Empresa2()
-            Dim db = b.ST.Core.dbE
-            Assert.True(StrSincro.ClSincro.ComprobarEstructura(db))
-            For Each t In {"ZS_SINCRO_CAB", "ZS_SINCRO_SECC", "ZS_SINCRO_OBJ"}
-                b.Sql("DELETE FROM " & t & " WHERE CODIGO='HKX'")
-            Next
-            db.NuevoRegistro("ZS_SINCRO_CAB", {"CODIGO", "NOMBRE", "CONEX_TIPO", "DEST_TIPO", "DEST_CADENA", "COMPROBAR_EXISTE", "DUPL_REEMPLAZAR"},
-                             {"HKX", "Facturas a EMP2", 0, 1, "server=(local);database=Empresa2", True, True})
-            db.NuevoRegistro("ZS_SINCRO_SECC", {"CODIGO", "SECCION", "NOMBRE", "ORDEN", "TIPO", "CAMPOS1", "TABLAS", "TABLA_DESTINO", "TIPO_DATOS", "CAMPOS_CLAVE_OR", "CAMPOS_CLAVE_DS"},
-                             {"HKX", 1, "Facturas", 1, "N", "C.COD_FACTURA,C.COD_TERCERO,C.TOTAL_DIV", "TB_CABFACT C", "TB_CABFACT", "L", "COD_FACTURA", "COD_FACTURA"})
-            db.NuevoRegistro("ZS_SINCRO_OBJ", {"CODIGO", "SECCION", "OBJETO", "ORDEN", "CAMPO_ORIGEN", "TIPO"}, {"HKX", 1, 1, 1, "*", "C"})
+            PlantillaSincro(b, "HKX", "Facturas", "C.COD_FACTURA,C.COD_TERCERO,C.TOTAL_DIV", "TB_CABFACT C", "TB_CABFACT", "COD_FACTURA")
             Parametros(b, {"FraVCodExport", "+HKX"})
             Todas(l) : Base027.Clic(Base027.Ctl(l, "ExportarFacturasMenuItem"))
             Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")

@@ -95,16 +95,7 @@ Public Class MenuPrincipal2Tests
     Public Sub StrSincro_CancelarYEjecutarPlantilla()
         Using b As New Base027
             b.Empresa2()
-            Dim db = b.ST.Core.dbE
-            Assert.True(StrSincro.ClSincro.ComprobarEstructura(db))
-            For Each t In {"ZS_SINCRO_CAB", "ZS_SINCRO_SECC", "ZS_SINCRO_OBJ"}
-                b.Sql("DELETE FROM " & t & " WHERE CODIGO='HN1'")
-            Next
-            db.NuevoRegistro("ZS_SINCRO_CAB", {"CODIGO", "NOMBRE", "CONEX_TIPO", "DEST_TIPO", "DEST_CADENA", "COMPROBAR_EXISTE", "DUPL_REEMPLAZAR"},
-                             {"HN1", "Básculas a EMP2", 0, 1, "server=(local);database=Empresa2", True, True})
-            db.NuevoRegistro("ZS_SINCRO_SECC", {"CODIGO", "SECCION", "NOMBRE", "ORDEN", "TIPO", "CAMPOS1", "TABLAS", "TABLA_DESTINO", "TIPO_DATOS", "CAMPOS_CLAVE_OR", "CAMPOS_CLAVE_DS"},
-                             {"HN1", 1, "Básculas", 1, "N", "Puesto,Bascula,Nombre,TIPO_BASCULA", "TB_BASCULAS", "TB_BASCULAS", "L", "Puesto,Bascula", "Puesto,Bascula"})
-            db.NuevoRegistro("ZS_SINCRO_OBJ", {"CODIGO", "SECCION", "OBJETO", "ORDEN", "CAMPO_ORIGEN", "TIPO"}, {"HN1", 1, 1, 1, "*", "C"})
+            PlantillaSincro(b, "HN1", "Básculas", "Puesto,Bascula,Nombre,TIPO_BASCULA", "TB_BASCULAS", "TB_BASCULAS", "Puesto,Bascula")
             Dim strDb = GetType(StrSincro.ClSincro).Assembly.GetType("StrSincro.ModGlobal").GetField("StrDb")
             strDb.SetValue(Nothing, Nothing)
             Dim m = b.Mostrar(New LorvaRa.FMain)

@@ -195,4 +195,18 @@ Public Module Respuestas
         b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('" & codigo & "', 1, 1, 1, 'C', '" & campo & "', 1, 0, 0, 0)")
     End Sub
 
+' A StrSincro template into EMP2: one section copying every field of the query's rows into a table, by its keys.
+    Public Sub PlantillaSincro(b As Base027, codigo As String, nombre As String, campos As String, tablas As String, destino As String, claves As String)
+        Dim db = b.ST.Core.dbE
+        Assert.True(StrSincro.ClSincro.ComprobarEstructura(db))
+        For Each t In {"ZS_SINCRO_CAB", "ZS_SINCRO_SECC", "ZS_SINCRO_OBJ"}
+            b.Sql("DELETE FROM " & t & " WHERE CODIGO='" & codigo & "'")
+        Next
+        db.NuevoRegistro("ZS_SINCRO_CAB", {"CODIGO", "NOMBRE", "CONEX_TIPO", "DEST_TIPO", "DEST_CADENA", "COMPROBAR_EXISTE", "DUPL_REEMPLAZAR"},
+                         {codigo, nombre & " a EMP2", 0, 1, "server=(local);database=Empresa2", True, True})
+        db.NuevoRegistro("ZS_SINCRO_SECC", {"CODIGO", "SECCION", "NOMBRE", "ORDEN", "TIPO", "CAMPOS1", "TABLAS", "TABLA_DESTINO", "TIPO_DATOS", "CAMPOS_CLAVE_OR", "CAMPOS_CLAVE_DS"},
+                         {codigo, 1, nombre, 1, "N", campos, tablas, destino, "L", claves, claves})
+        db.NuevoRegistro("ZS_SINCRO_OBJ", {"CODIGO", "SECCION", "OBJETO", "ORDEN", "CAMPO_ORIGEN", "TIPO"}, {codigo, 1, 1, 1, "*", "C"})
+    End Sub
+
 End Module
