@@ -74,6 +74,28 @@ Public Class MenuTests
         End Using
     End Sub
 
+    ' Conexión › Propiedades de la empresa shows the company's T_Empresas row (its Nombre box is
+    ' TextBox15); a new name is saved with "(F3) Grabar y cerrar" and shown the next time.
+    <Fact>
+    Public Sub PropiedadesEmpresa_MuestraSuNombre_YGrabaElNuevo()
+        Using b As New Base027
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Dim leidos As New List(Of String)
+            For Each nuevo In {"Carnicas del Norte SL", Nothing}
+                b.Dialogos.Acciones("FEmpresa") = Sub(w)
+                                                      leidos.Add(Base027.Ctl(w, "TextBox15").Text)
+                                                      If nuevo Is Nothing Then w.Close() : Return
+                                                      Base027.Ctl(w, "TextBox15").Text = nuevo
+                                                      Base027.Clic(Base027.Ctl(w, "TSB_Grabar"))
+                                                  End Sub
+                Base027.Clic(Base027.Ctl(f, "EmpresaMenuItem"))
+            Next
+            b.ST.Core.dbComunes.EjecutarSql("UPDATE T_Empresas SET Nombre='Empresa 1' WHERE Empresa='EMP1'", False)
+            Assert.Equal({"Empresa 1", "Carnicas del Norte SL"}, leidos)
+            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("Exception"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Usuarios_NuevoConPerfil_EntraConSuContrasena()
         Using b As New Base027

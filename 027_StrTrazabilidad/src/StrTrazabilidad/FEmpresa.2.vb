@@ -5,7 +5,7 @@ Namespace StrTrazabilidad
 Partial Public Class FEmpresa
     Inherits System.Windows.Forms.Form
 
-  Private Sub FEmpresa_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub FEmpresa_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     'Provocada justo antes de KeyPress cuando se pulsa una tecla.
 
     Try
@@ -34,7 +34,7 @@ Partial Public Class FEmpresa
 
   End Sub
 
-  Private Sub FEmpresa_Load(sender As Object, e As EventArgs)
+  Private Sub FEmpresa_Load(sender As Object, e As EventArgs) Handles MyBase.Load
     Try
       SW.Form.__Eventos.ColocarEventosSeleccionarF12(Me.TImagenFondo)
       SW.Form.__Eventos.ColocarEventosSeleccionarF12(Me.TFechaMinima)
