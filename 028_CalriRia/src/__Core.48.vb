@@ -100,7 +100,7 @@ Partial Public Class __Core
 		Public Class __Perfiles
 			Inherits __Maestro
 			Public Sub New(cnx As __Conexion)
-				MyBase.New(cnx, "Perfiles", __Maestro.Crear_DD("S_Perfiles", "P", "", "Perfil", "Descripcion", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 20), "Perfiles")
+				MyBase.New(cnx, "Perfiles", __Maestro.Crear_DD("S_Perfiles", "P", "", "Perfil", "Descripcion", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 20), "Perfiles", 0, NorsaNia.__Conexion.BasesDeDatos.Sistema)
 			End Sub
 
 			''' <summary>

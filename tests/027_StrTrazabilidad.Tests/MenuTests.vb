@@ -96,6 +96,30 @@ Public Class MenuTests
         End Using
     End Sub
 
+    ' Mantenimiento de usuarios › Perfiles › Nuevo: the profile and its rights go to the system
+    ' database, where the sign-in's permissions and FrmOperaciones read them.
+    <Fact>
+    Public Sub Perfiles_NuevoPerfil_SusDerechosEnSistema()
+        Using b As New Base027
+            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM S_Perfiles WHERE Perfil='VENTAS2'", False)
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(f, "MantenimientoDeUsuariosToolStripMenuItem"))
+            Dim u = Base027.Abierto("FUsuarios")
+            DirectCast(Base027.Ctl(u, "TabC"), TabControl).SelectedIndex = 1
+            b.Dialogos.Acciones("FPerfil") = Sub(w)
+                                                 Base027.Ctl(w, "TPerfil").Text = "Ventas"
+                                                 DirectCast(Base027.Ctl(w, "TV"), TreeView).Nodes.Find("ACCESO_VENTAS", True)(0).Checked = True
+                                                 b.Dialogos.Acciones("Form") = Sub(i) Responder(i, "VENTAS2")
+                                                 Base027.Clic(Base027.Ctl(w, "BAceptar"))
+                                             End Sub
+            Base027.Clic(Base027.Ctl(u, "TSB_Nuevo"))
+            Assert.Equal("Ventas", SL.__DB.__A_Texto(b.ST.Core.dbComunes.DimeValorCampo("SELECT Descripcion FROM S_Perfiles WHERE Perfil='VENTAS2'")))
+            Assert.True(b.ST.Core.Permisos.TienePermisos("VENTAS2", "ACCESO_VENTAS"))
+            Assert.False(b.ST.Core.Permisos.TienePermisos("VENTAS2", "ACCESO_COMPRAS"))
+            Assert.Equal("Ventas", b.ST.Core.Sistema.Perfiles.DataRow("VENTAS2")("Descripcion").ToString)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Usuarios_NuevoConPerfil_EntraConSuContrasena()
         Using b As New Base027
