@@ -293,6 +293,31 @@ Public Class MenuTests
         End Using
     End Sub
 
+    ' As INICIAR:DATOS_BASICOS, INICIAR:USUARIOS and INICIAR:BASES:DIVISAS open them, without a
+    ' parent: the company's properties, the users and the currencies, each with its rows.
+    <Fact>
+    Public Sub Opciones_DatosBasicosUsuariosYDivisas_AbrenConSusDatos()
+        Using b As New Base027
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FEmpresa") = Sub(w)
+                                                  vistos.Add(Base027.Ctl(w, "TextBox15").Text)
+                                                  w.Close()
+                                              End Sub
+            b.Dialogos.Acciones("FUsuarios") = Sub(w)
+                                                   vistos.Add(CStr(DirectCast(Base027.Ctl(w, "GridView2"), DevExpress.XtraGrid.Views.Grid.GridView).GetDataRow(0)("Usuario")))
+                                                   w.Close()
+                                               End Sub
+            b.Dialogos.Acciones("FMaestro") = Sub(w)
+                                                  vistos.Add(w.Text & ":" & Text.RegularExpressions.Regex.Match(String.Join(" ", CerradorDialogos.Todos(w).Select(Function(c) c.Text)), "(\d+) registros").Groups(1).Value)
+                                                  w.Close()
+                                              End Sub
+            b.ST.Empresa.PantallaPropiedades(b.ST.Core.Sistema.Empresa.Codigo)
+            b.ST.Seguridad.PantallaSeguridad(Nothing)
+            b.ST.Core.Sistema.Monedas.WinPantallaMaestro(Nothing, "")
+            Assert.Equal({"Empresa 1", "ADMIN", "Monedas:2"}, vistos)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Informes_ListadosReportsDashboardYEmail()
         Using b As New Base027

@@ -309,6 +309,18 @@ Module ModInicio
                                     _ST.Core.Empresa.TiposTercero.WinPantallaMaestro(Nothing, "")
                                     End
 
+                                Case "DATOS_BASICOS"
+                                    _ST.Empresa.PantallaPropiedades(_ST.Core.Sistema.Empresa.Codigo)
+                                    End
+
+                                Case "USUARIOS"
+                                    _ST.Seguridad.PantallaSeguridad(Nothing)
+                                    End
+
+                                Case "BASES:DIVISAS"
+                                    _ST.Core.Sistema.Monedas.WinPantallaMaestro(Nothing, "")
+                                    End
+
                                 Case "ETIQUETAS"
                                     StrTrazabilidad.StrT.Etiquetas.PantallaLista(Nothing)
 
