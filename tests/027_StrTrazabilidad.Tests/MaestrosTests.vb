@@ -63,6 +63,32 @@ Public Class MaestrosTests
         End Using
     End Sub
 
+    ' As INICIAR:ARTICULOS and INICIAR:TERCEROS open them, without a parent: each list shows its
+    ' rows as it opens.
+    <Fact>
+    Public Sub Opciones_ArticulosYTerceros_AbrenConSusFilas()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='A903'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('A903','Lomo de cerdo')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='T903'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION) VALUES ('T903','Carnes Sur SL','A')")
+            Dim vistos As New List(Of String)
+            For Each lista In {"FArticulosLista", "FTercerosLista"}
+                b.Dialogos.Acciones(lista) = Sub(w)
+                                                 ' Activated raised as the window manager does on showing it.
+                                                 Base027.Llamar(w, "OnActivated", EventArgs.Empty)
+                                                 Dim v = DirectCast(Base027.Ctl(w, If(lista = "FArticulosLista", "GridView1", "GridView2")), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                 vistos.AddRange(Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)(0).ToString))
+                                                 w.Close()
+                                             End Sub
+            Next
+            StrTrazabilidad.StrT.Datos.Articulos.PantallaLista(Nothing)
+            StrTrazabilidad.StrT.Datos.Terceros.PantallaLista(Nothing)
+            Assert.Contains("A903", vistos)
+            Assert.Contains("T903", vistos)
+        End Using
+    End Sub
+
     ' The centre card: accepting with no centre code saves nothing and says so; cancelling a new
     ' one gives no third party back, so Centros.PantallaNuevo answers False.
     <Fact>

@@ -38,6 +38,9 @@ Partial Public Class FArticulosLista
                 ' RellenaLV does nothing until this flag is set, so lists are not filled before
                 ' the first activation.
                 _FormularioCargado = True
+                ' As FMain's child the window is activated before it loads, and the load's filters
+                ' fill the lists; shown without a parent (INICIAR:ARTICULOS) it has loaded already.
+                If _StrGrid IsNot Nothing Then RellenaLV()
             End If
             ' Runs on every activation; the 5-minute throttle keeps repeated focus changes cheap.
             Me.ComprobarTareasPendientes()

@@ -140,6 +140,10 @@ Partial Friend Class FTercerosLista
                 TabC.TabPages.RemoveAt(2)
             End If
 
+            ' The filter boxes above change before the grids exist, so the list is filled here,
+            ' whether FMain's menu or INICIAR:TERCEROS opens it.
+            RellenaLV()
+
         Catch ex As System.Exception
             SW.Util.MostrarError(ex)
         End Try
