@@ -1025,6 +1025,13 @@ Public Class StrTrazabilidadConfiguracion
                         E.IncrementarCampos(TT, "Raza", "VARCHAR", 4, 0, 0, True)
                         E.IncrementarCampos(TT, "Descripcion", "VARCHAR", 50, 0, 0, False)
                         E.IncrementarCampos(TT, "Simogan", "VARCHAR", 4, 0, 0, False)
+                        E.IncrementarCampos(TT, "UsuarioCrea", "VARCHAR", 20, 0, 0, False)
+                        E.IncrementarCampos(TT, "FechaCrea", "DATETIME")
+                        E.IncrementarCampos(TT, "UsuarioModifica", "VARCHAR", 20, 0, 0, False)
+                        E.IncrementarCampos(TT, "FechaModifica", "DATETIME")
+                        E.IncrementarCampos(TT, "UsuarioAnulacion", "VARCHAR", 20, 0, 0, False)
+                        E.IncrementarCampos(TT, "FechaAnulacion", "DATETIME")
+                        E.IncrementarCampos(TT, "Observacion", "TEXT")
                         E = Nothing
 
                         ' MV_Estados

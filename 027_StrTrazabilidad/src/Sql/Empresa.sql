@@ -1318,6 +1318,13 @@ CREATE TABLE MV_Razas (
     Raza varchar(4) NOT NULL,
     Descripcion varchar(50),
     Simogan varchar(4),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text,
     PRIMARY KEY (Raza)
 );
 
