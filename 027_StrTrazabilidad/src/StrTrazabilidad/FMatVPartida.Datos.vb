@@ -16,6 +16,7 @@ Namespace StrTrazabilidad
                 If IsDate(v("Fecha")) Then TFecha.Text = Format(CDate(v("Fecha")), "d")
                 TGuia.Text = v("Guia") : TExplotacion.Text = v("Explotacion") : TObservacion.Text = v("Observacion")
                 SW.Form.Control.Combo.Situar(CoEstado, v("Estado"))
+                ChGenerarCompraAnimales.Checked = SL.__DB.__A_Boolean(v("RealizarCompra")) : ChMaquila.Checked = SL.__DB.__A_Boolean(v("EsMaquila"))
                 Return True
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")
@@ -34,6 +35,8 @@ Namespace StrTrazabilidad
                     If(IsDate(TFecha.Text), ",Fecha=" & q.A_Fecha(CDate(TFecha.Text)), "") &
                     " WHERE Id=" & z_Id
                 If _Sesion.Db.EjecutarSql(Sql, False) <= 0 Then MsgBox("Error grabando la partida") : Return False
+                ' The "Compra" and "Maquila" boxes: the purchase and maquila settlements read them.
+                _Sesion.Db.EjecutarSqlParametros("UPDATE MV_Partidas SET RealizarCompra={0},EsMaquila={1} WHERE Id={2}", {ChGenerarCompraAnimales.Checked, ChMaquila.Checked, z_Id}, False)
                 Return True
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")

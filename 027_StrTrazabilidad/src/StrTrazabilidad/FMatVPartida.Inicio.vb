@@ -23,6 +23,11 @@ Namespace StrTrazabilidad
             End If
         End Sub
 
+        ''' <summary>F3 saves, as "(F3) Grabar" does.</summary>
+        Private Sub FMatVPartida_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+            If e.KeyCode = Keys.F3 Then TSB_Grabar.PerformClick()
+        End Sub
+
         Private Sub TSB_Grabar_Click(sender As Object, e As EventArgs) Handles TSB_Grabar.Click
             Try
                 If z_Id = 0 Then
