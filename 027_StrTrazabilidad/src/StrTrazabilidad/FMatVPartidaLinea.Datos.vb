@@ -54,6 +54,9 @@ Namespace StrTrazabilidad
                     If(IsDate(TFechaNacimiento.Text), ",FechaNacimiento=" & q.A_Fecha(CDate(TFechaNacimiento.Text)), "") &
                     " WHERE Id=" & z_Partida & " AND Linea=" & z_Linea
                 If _Sesion.Db.EjecutarSql(Sql, False) <= 0 Then MsgBox("Error grabando la línea") : Return False
+                ' The viscera decommissioned (Decomisos e incidencias), as RellenaLinea reads them.
+                _Sesion.Db.EjecutarSqlParametros("UPDATE MV_PartidasLin SET Dec_Higado={0},Dec_Pulmon={1},Dec_Rinon={2},Dec_Corazon={3},Dec_Digestivo={4},Dec_Cabeza={5},Dec_Piel={6} WHERE Id={7} AND Linea={8}",
+                                                 {ChHigado.Checked, ChPulmon.Checked, ChRinon.Checked, ChCorazon.Checked, ChDigestivo.Checked, ChCabeza.Checked, ChPiel.Checked, z_Partida, z_Linea}, False)
                 DialogResult = DialogResult.OK
                 Return True
             Catch ex As Exception
