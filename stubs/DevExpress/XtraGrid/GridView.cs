@@ -240,6 +240,10 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (OptionsView.RowAutoHeight) g.DefaultCellStyle.WrapMode = DataGridViewTriState.True;
             Appearance.Row.ApplyToStyle(g.DefaultCellStyle);
             Appearance.HeaderPanel.ApplyToStyle(g.ColumnHeadersDefaultCellStyle);
+            // Rows and headers as tall as their appearance's font, as the grid sizes them (a cell lower than its font shows no text).
+            int alto = Appearance.Row.Font == null ? 0 : Appearance.Row.Font.Height + 6;
+            if (RowHeight <= 0 && alto > g.RowTemplate.Height) { g.RowTemplate.Height = alto; foreach (DataGridViewRow r in g.Rows) r.Height = alto; }
+            if (Appearance.HeaderPanel.Font != null) g.ColumnHeadersHeight = Math.Max(g.ColumnHeadersHeight, Appearance.HeaderPanel.Font.Height + 6);
             if (OptionsView.EnableAppearanceOddRow) Appearance.OddRow.ApplyToStyle(g.AlternatingRowsDefaultCellStyle);
             GridControl.FindPanel.Visible = OptionsFind.AlwaysVisible;
             GridControl.Footer.Visible = OptionsView.ShowFooter;
