@@ -3,7 +3,9 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ' Area J (cattle slaughter): a lot starts its slaughter from the lots list, one carcass is
-' classified and weighed on workstation 001's TCP scale and shows in the romaneo.
+' classified and weighed on workstation 001's TCP scale and shows in the romaneo; the breeds'
+' master, the lot's purchase marks and settlement, an animal's viscera decommissioned and the
+' farmers' information screen.
 Public Class VacunoTests
 
     ' The lots list filtered on one farmer, all its lots chosen, Selección > Comenzar matanza.
@@ -109,6 +111,144 @@ Public Class VacunoTests
             Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("no está PENDIENTE"))
             Assert.Equal("D", b.Valor("SELECT Estado FROM MV_Partidas WHERE Id=" & id))
             Assert.Equal("", b.Valor("SELECT COALESCE(OrdenMatanza, '') FROM MV_PartidasLin WHERE Id=" & id))
+        End Using
+    End Sub
+
+    ' A lot of farmer G3x (of type GAN) dated today in the given state, with two animals of article G3A (crotal
+    ' ES3x00000001/2) weighed 312.5 and 298 kg at 4.5 a kg, slaughtered today when in slaughter.
+    Private Shared Function Lote(b As Base027, tercero As String, estado As String) As String
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='GAN'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('GAN', 'Ganaderos', 'P')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & tercero & "'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION, COD_TIPO_P, MAT_TIPO_LIQC) VALUES ('" & tercero & "', 'Ganadero " & tercero & "', 'A', 'GAN', 'G3L')")
+        b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='G3A'")
+        b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE) VALUES ('G3A', 'Canal vacuno')")
+        Dim hoy = Today.ToString("yyyy-MM-dd")
+        b.Sql("INSERT INTO MV_Partidas (Empresa, Delegacion, Fecha, TipoTercero, CodTercero, Estado) VALUES ('EMP1', '01', '" & hoy & "', 'GAN', '" & tercero & "', '" & estado & "')")
+        Dim id = b.Valor("SELECT MAX(Id) FROM MV_Partidas WHERE CodTercero='" & tercero & "'")
+        For i = 1 To 2
+            b.Sql("INSERT INTO MV_PartidasLin (Id, Linea, Crotal, CodArticulo, PesoNetoConOreo, PrecioCompra, ImporteCompra, OrdenMatanza, FechaMatanza) VALUES (" & id & ", " & i & ", 'ES" & tercero.Substring(1) & "0000000" & i & "', 'G3A', " & If(i = 1, "312.5", "298") & ", 4.5, 0, " & If(estado = "E", i & ", '" & hoy & "'", "NULL, NULL") & ")")
+        Next
+        Return id
+    End Function
+
+    ' Matanza › Vacuno › Datos básicos › Razas: two breeds made with the master's Nuevo are listed
+    ' with who made them; an animal given one shows its name and keeps it.
+    <Fact>
+    Public Sub Razas_DosNuevasEnSuMaestro_SeListanYLasLlevaUnAnimal()
+        Using b As New Base027
+            b.Sql("DELETE FROM MV_Razas WHERE Raza IN ('G3AV', 'G3RG')")
+            Dim id = Lote(b, "G35", "P")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "MatVRazasMenuItem"))
+            Base027.Pausa(600)
+            Dim f = m.MdiChildren.OfType(Of NorsaNia.FMaestro).Last
+            For Each r In {({"G3AV", "Avilena"}), ({"G3RG", "Rubia gallega"})}
+                b.Dialogos.Acciones("FEdicion") = Sub(e)
+                                                      Dim fe = DirectCast(e, NorsaNia.FEdicion)
+                                                      fe.DimeControl("Raza").Text = r(0)
+                                                      fe.DimeControl("Descripcion").Text = r(1)
+                                                      fe.StrLayout.PulsarAceptar()
+                                                  End Sub
+                DirectCast(Base027.Ctl(f, "TSB_Nuevo"), DevExpress.XtraBars.BarItem).PerformClick()
+                Base027.Pausa(600)
+            Next
+            Dim lista = f.StrGrid.DimeDT.Rows.Cast(Of DataRow).Select(Function(r) r("Raza").ToString).Where(Function(r) r.StartsWith("G3")).ToArray
+            f.Close()
+            Assert.True({"G3AV", "G3RG"}.SequenceEqual(lista), String.Join(",", lista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("G3AV:ADMIN G3RG:ADMIN", b.Valor("SELECT GROUP_CONCAT(Raza || ':' || UsuarioCrea, ' ') FROM (SELECT * FROM MV_Razas WHERE Raza LIKE 'G3%' ORDER BY Raza)"))
+            Dim nombre = ""
+            b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(l)
+                                                           Escribir(l, "TRaza", "G3RG")
+                                                           Salir(Ctrl(l, "TRaza"))
+                                                           nombre = Texto(l, "LRazaNombre")
+                                                           Base027.Clic(Base027.Ctl(l, "TSB_Grabar"))
+                                                       End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
+            Assert.Equal("Rubia gallega|G3RG", nombre & "|" & b.Valor("SELECT Raza FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=1"))
+        End Using
+    End Sub
+
+    ' The lot's card: "Compra" and "Maquila" ticked and saved are shown ticked when the lot is
+    ' opened again; with the farmer's purchase settlement type (one line of article-grouped
+    ' carcasses), the card's Generar liquidación de compra makes its invoice: two animals, 610.5 kg.
+    <Fact>
+    Public Sub FichaPartida_CompraYMaquilaSeGuardan_YLaCompraSeLiquida()
+        Using b As New Base027
+            ' The tables' names, as the program's start reads them.
+            GetType(LorvaRa.ModInicio).GetMethod("LeerTablas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+            b.Sql("DELETE FROM MV_TiposLiquidacion WHERE Tipo='G3L'")
+            b.Sql("INSERT INTO MV_TiposLiquidacion (Tipo, Nombre) VALUES ('G3L', 'Compra de canales')")
+            b.Sql("DELETE FROM MV_LiquidacionLinea WHERE Tipo='G3L'")
+            b.Sql("INSERT INTO MV_LiquidacionLinea (Tipo, Codigo, Nombre, Orden, Precio, TipoPrecio, TipoFra, TipoAgrupacion) VALUES ('G3L', 'L1', 'Canales', 1, 0, 0, 'C', 'Articulo')")
+            b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='FP' AND SERIE='LC'")
+            b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('FP', 'EMP1', '01', '" & Today.Year & "', 'LC', 0)")
+            Dim id = Lote(b, "G36", "D")
+            Dim marcas As New List(Of String)
+            Dim marca = Sub(p As Form) marcas.Add(DirectCast(Base027.Ctl(p, "ChGenerarCompraAnimales"), CheckBox).Checked & "|" & DirectCast(Base027.Ctl(p, "ChMaquila"), CheckBox).Checked)
+            b.Dialogos.Respuesta = DialogResult.Yes
+            b.Dialogos.Acciones("FMatVPartida") = Sub(p)
+                                                      marca(p)
+                                                      DirectCast(Base027.Ctl(p, "ChGenerarCompraAnimales"), CheckBox).Checked = True
+                                                      DirectCast(Base027.Ctl(p, "ChMaquila"), CheckBox).Checked = True
+                                                      Base027.Clic(Base027.Ctl(p, "TSB_Grabar"))
+                                                      Base027.Clic(Base027.Ctl(p, "TSB_LiquidarCompra"))
+                                                      p.Close()
+                                                  End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(id))
+            b.Dialogos.Acciones("FMatVPartida") = Sub(p)
+                                                      marca(p)
+                                                      p.Close()
+                                                  End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(id))
+            Assert.True({"False|False", "True|True"}.SequenceEqual(marcas), String.Join(" / ", marcas) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("1|1", b.Valor("SELECT RealizarCompra || '|' || EsMaquila FROM MV_Partidas WHERE Id=" & id))
+            Assert.True("G3A|2|610.5" = b.Valor("SELECT CODIGO || '|' || CAST(UD AS INT) || '|' || KG FROM TB_LINFACTC WHERE COD_FACTURA=(SELECT FraCCanales FROM MV_Partidas WHERE Id=" & id & ")"), String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' The animal's card, Decomisos e incidencias: Hígado ticked and F3 saves Dec_Higado, shown
+    ' ticked when the animal is opened again.
+    <Fact>
+    Public Sub FichaAnimal_HigadoDecomisado_SeGuardaYSeVe()
+        Using b As New Base027
+            Dim id = Lote(b, "G37", "P")
+            b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(l)
+                                                           DirectCast(Base027.Ctl(l, "ChHigado"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                                                           Base027.Llamar(l, "FMatVPartidaLinea_KeyDown", l, New KeyEventArgs(Keys.F3))
+                                                       End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
+            Dim visto As Boolean
+            b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(l)
+                                                           visto = DirectCast(Base027.Ctl(l, "ChHigado"), DevExpress.XtraEditors.CheckEdit).Checked
+                                                           l.Close()
+                                                       End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
+            Assert.True("1|0" = b.Valor("SELECT Dec_Higado || '|' || Dec_Pulmon FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=1"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(visto)
+        End Using
+    End Sub
+
+    ' Información a ganaderos: the lot's two animals slaughtered today, not yet graded, are rows
+    ' of the pending grid with their values, its rows and headers as tall as the grid's large font
+    ' (lower, they showed neither headers nor text).
+    <Fact>
+    Public Sub InfoGanaderos_LosAnimalesDeHoy_ConSusColumnasYValores()
+        Using b As New Base027
+            Dim id = Lote(b, "G38", "E")
+            Dim filas = "", alto = False
+            b.Dialogos.Acciones("FInfoGanaderos") = Sub(f)
+                                                        Dim v = DirectCast(Base027.Ctl(f, "GridView2"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                        filas = String.Join(",", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetRowCellValue(i, "Crotal") & ":" & v.GetRowCellValue(i, "Nombre")).Where(Function(t) t.StartsWith("ES38")))
+                                                        Dim g = Ctrl(f, "GridPte").Controls.OfType(Of DataGridView).Single
+                                                        alto = g.Rows.Count > 0 AndAlso g.Rows(0).Height > v.Appearance.Row.Font.Height AndAlso g.ColumnHeadersHeight > v.Appearance.HeaderPanel.Font.Height
+                                                        f.Close()
+                                                    End Sub
+            StrTrazabilidad.StrT.Doc.MatV.PantallaInfoGanaderos()
+            b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id=" & id)
+            b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE Id=" & id)
+            Assert.Equal("ES3800000002:Canal vacuno,ES3800000001:Canal vacuno", filas)
+            Assert.True(alto)
         End Using
     End Sub
 
