@@ -181,6 +181,40 @@ Public Class BotonesFacturas3Tests
         End Using
     End Sub
 
+    ' Exportar facturas with FraVCodExport "-1" (A3's company 1): the invoice, its text line and 10 kg
+    ' at 6 priced by weight, reaches A3 as an invoice of the customer of 60 + 10 % (the article's VAT
+    ' in A3) with the text line as its concept alone, and its effect of 66 to collect; it is marked exported.
+    <Fact>
+    Public Sub Lista_ExportarFacturasAA3ERP()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = ListaFacturas(b, "H49", Nothing, fra)
+            Dim a3 = Respuestas.A3(b)
+            a3.EjecutarSql("INSERT INTO ARTICULO (CODART, DESCART, TIPIVA) VALUES ('AFAC', 'Lomo', 'RED10')", False)
+            b.Sql("UPDATE TB_LINFACT SET TIPO_PR=0, PRECIO_DIVISA=6 WHERE CODIGO='AFAC' AND COD_FACTURA='" & fra & "'")
+            Dim texto = b.Valor("SELECT CONCEPTO FROM TB_LINFACT WHERE CODIGO='LF' AND COD_FACTURA='" & fra & "'")
+            Assert.NotEqual("", texto)
+            ' A company A3 lacks: it says so, and the invoice stays unexported.
+            Parametros(b, {"FraVCodExport", "-9"})
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "ExportarFacturasMenuItem"))
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("No existe la empresa 9"))
+            Assert.Equal("", b.Valor("SELECT FECHA_EXP FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Parametros(b, {"FraVCodExport", "-1"})
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "ExportarFacturasMenuItem"))
+            Parametros(b, {"FraVCodExport", Nothing})
+            Dim log = Application.OpenForms.OfType(Of SW.FListaMensajes).Last
+            Assert.Contains("Exportada " & fra, log.TextoLineas)
+            log.Close()
+            Dim v = Function(s As String) SL.__DB.__A_Texto(a3.DimeValorCampo(s))
+            Assert.Equal("H49|" & fra & "|60|6|66", v("SELECT CODCLI+'|'+REFERENCIA+'|'+CAST(CAST(BASE AS INT) AS VARCHAR)+'|'+CAST(CAST(TOTIVA AS INT) AS VARCHAR)+'|'+CAST(CAST(TOTDOC AS INT) AS VARCHAR) FROM CABEFACV"))
+            Dim lineas = a3.DataTable("SELECT CODART, DESCLIN, UNIDADES, PRECIO FROM LINEFACT ORDER BY NUMLINFAC").Rows.Cast(Of DataRow)
+            Assert.Equal({"|" & texto, "AFAC|Lomo|10|6"}, lineas.Select(Function(r) r(0).ToString & "|" & r(1).ToString & If(r(0).ToString = "", "", "|" & Val(r(2)) & "|" & Val(r(3)))))
+            Assert.Equal("C|H49|66", v("SELECT COBPAG+'|'+CODTERCERO+'|'+CAST(CAST(IMPORTE AS INT) AS VARCHAR) FROM CARTERA"))
+            a3.Conexion.Close()
+            Assert.NotEqual("", b.Valor("SELECT FECHA_EXP FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+        End Using
+    End Sub
+
     ' Ventas › Facturas › Nueva factura opens the new document's window (FDoc) as a sales invoice:
     ' customer HP1 and one line of article HPA (2 units at 10 per unit, VAT G), saved with F3, make
     ' a numbered invoice of the customer's series with its line and totals (24.20 with VAT), which

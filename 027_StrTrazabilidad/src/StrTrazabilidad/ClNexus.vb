@@ -7,12 +7,15 @@ Namespace StrTrazabilidad
     ''' </summary>
     Public Class ClNexus
 
-        ''' <summary>Starts the link and selects the A3 company (the current company's when none is given).</summary>
+        ''' <summary>Starts the link and selects the A3 company (the current company's when none is given); without info, a failure is told in a message.</summary>
         Public Shared Function ConectarNax(considerarPendiente As Boolean, info As Label, Optional empresa As String = "") As Boolean
             If empresa = "" Then empresa = _ST.Empresa.NexusEmpresa
             If empresa = "" Then MsgBox("No se ha definido la empresa de A3ERP (EmpresaNexus)") : Return False
             If StrNax.EmpresaActiva = empresa Then Return True
-            Return StrNax.EmpresaSeleccionar(empresa, info)
+            Dim aviso = If(info, New Label)
+            If StrNax.EmpresaSeleccionar(empresa, aviso) Then Return True
+            If info Is Nothing Then MsgBox(aviso.Text)
+            Return False
         End Function
 
         ''' <summary>The A3 company's database (connection string NexusConexion, database NexusBaseDatos when given).</summary>
@@ -155,8 +158,12 @@ Namespace StrTrazabilidad
             End Try
         End Function
 
-        ''' <summary>Exports an invoice (tipo 0 sales, 1 purchase) to the A3 company: its header, then a line for each of its lines; True when A3 wrote it.</summary>
-        Public Shared Function ExportarFactura(empresa As String, codFactura As String, tipo As Integer, log As SW.FListaMensajes) As Boolean
+        ''' <summary>
+        ''' Exports an invoice (tipo 0 sales, 1 purchase) to the A3 company: its header, then a line for each of its lines
+        ''' (a text line, article LF, as its concept with no article); True when A3 wrote it. Without a log, one is opened.
+        ''' </summary>
+        Public Shared Function ExportarFactura(empresa As String, codFactura As String, tipo As Integer, ByRef log As SW.FListaMensajes) As Boolean
+            If log Is Nothing Then log = New SW.FListaMensajes With {.Text = "Exportación de facturas"} : log.Show(System.Windows.Forms.Form.ActiveForm)
             Try
                 Dim esCompra = tipo = 1
                 Dim tablaCab = If(esCompra, TablaFraCCab, TablaFraVCab), tablaLin = If(esCompra, TablaFraCLin, TablaFraVLin)
@@ -168,9 +175,9 @@ Namespace StrTrazabilidad
                 Dim fra = StrNax.FraNuevaCabecera(esCompra, CDate(cab.Rows(0)(0)), cab.Rows(0)(1).ToString, codFactura, Nothing, Nothing, False, True, True, Nothing, Nothing)
                 If fra Is Nothing Then Return False
                 For Each l As DataRow In ConsultaDT(_Sesion.Db, "SELECT CODIGO,CONCEPTO,PRECIO_DIVISA,UD,KG,TIPO_PR,P_DESC1,P_DESC2,P_DESC3 FROM " & tablaLin & " WHERE COD_FACTURA=@p0 ORDER BY NUM_LINEA", codFactura).Rows
-                    ' TIPO_PR 1 prices by the kilo, else by the unit.
-                    Dim cantidad = If(SL.__DB.__A_Integer(l(5)) = 1, SL.__DB.__A_Double(l(4)), SL.__DB.__A_Double(l(3)))
-                    If Not StrNax.FraNuevaLinea(fra, "", l(0).ToString, l(1).ToString, "", SL.__DB.__A_Double(l(2)), cantidad, False,
+                    ' TIPO_PR 1 prices by units, else by weight (KG).
+                    Dim cantidad = If(SL.__DB.__A_Integer(l(5)) = 1, SL.__DB.__A_Double(l(3)), SL.__DB.__A_Double(l(4)))
+                    If Not StrNax.FraNuevaLinea(fra, "", If(l(0).ToString = "LF", "", l(0).ToString), l(1).ToString, "", SL.__DB.__A_Double(l(2)), cantidad, False,
                                                 SL.__DB.__A_Double(l(6)), SL.__DB.__A_Double(l(7)), SL.__DB.__A_Double(l(8)), 0, 0, 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing) Then Return False
                 Next
                 Dim id As Long, serie As String = "", numero As Integer, asiento As Long
@@ -188,12 +195,19 @@ Namespace StrTrazabilidad
     Public Class __StrNax
         Inherits PelvoTra.CnxNax
 
-        ''' <summary>The A3 company the link is on ("" without link).</summary>
+        Private _empresa As String = ""
+
+        ''' <summary>The A3 company the link is on, as it was selected (code or name; "" without link).</summary>
         Public ReadOnly Property EmpresaActiva As String
             Get
-                Return EmpresaActual()
+                Return If(EmpresaActual() = "", "", _empresa)
             End Get
         End Property
+
+        Public Shadows Function EmpresaSeleccionar(empresa As String, info As Label) As Boolean
+            _empresa = If(MyBase.EmpresaSeleccionar(empresa, info), empresa, "")
+            Return _empresa <> ""
+        End Function
 
         ''' <summary>
         ''' A portfolio entry of an invoice: to pay (esCompra) or to collect, of the third party, due
