@@ -292,6 +292,26 @@ Public Class MenuTests
         End Using
     End Sub
 
+    ' Reports on a company database as the shipped schema makes it (EMP2's, no structure check run):
+    ' the chooser opens on its reports of chapter StrTrazabilidad, none yet.
+    <Fact>
+    Public Sub Informes_ReportsEnUnaEmpresaNueva()
+        Using b As New Base027
+            b.Empresa2()
+            Dim db2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            Dim visto = ""
+            b.Dialogos.Acciones("FSeleccionaInforme") = Sub(s)
+                                                            Dim g = CType(Base027.Ctl(s, "Grid"), DataGridView)
+                                                            visto = String.Join(",", g.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name)) & ":" & g.Rows.Count
+                                                            s.DialogResult = DialogResult.Cancel
+                                                        End Sub
+            Dim conf = New DrameZa.ControlImpresion(db2).SeleccionaInforme_Imprimir("", "StrTrazabilidad")
+            db2.Conexion.Close()
+            b.Empresa2(False)
+            Assert.Equal("INFORME,NOMBRE,CAPITULO:0|", visto & "|" & conf.Formato)
+        End Using
+    End Sub
+
     ' ? › Links: the links of TB_LINKS (system database) by group, each group once however often the
     ' menu opens.
     <Fact>

@@ -1,6 +1,6 @@
 -- Empresa.sql: tables of a company database (the one that T_Empresas.Conexion opens).
 -- Columns and types follow what the code reads and writes. The tables that SL.__Estructura
--- declares for a company (MV_*, DocOfe*, ZI_*, ZS_*, FORM_*, UT_Sql*, WF_*,
+-- declares for a company (MV_*, DocOfe*, ZS_*, FORM_*, UT_Sql*, WF_*,
 -- CFG_Deposito ...) are created by the program's own structure check and are not repeated here.
 -- Plain T-SQL; one statement per ';' at a line end.
 
@@ -6017,6 +6017,48 @@ CREATE TABLE ZE_EXPORT_SECC (
     ISQL text,
     PRIMARY KEY (CODIGO, SECCION)
 );
+
+-- The reports of 025 DrameZa (·Informes › Reports, the designer of Mantenimiento › Datos básicos ›
+-- Definición de INFORMES), with the columns of DrameZa.ControlImpresion.ComprobarEstructura.
+CREATE TABLE ZI_BUFFER (FECHA date NOT NULL, USUARIO varchar(10) NOT NULL, INFORME varchar(10),
+    CONDICION varchar(255), OBSERVACION varchar(255), PRIMARY KEY (FECHA, USUARIO));
+
+CREATE TABLE ZI_ESTILOS (ESTILO varchar(10) NOT NULL, INFORME varchar(10) NOT NULL, NOMBRE varchar(50),
+    FUENTE varchar(100), TAMANO decimal(6,2), NEGRITA int, CURSIVA int, SUBRAYADA int, PRIMARY KEY (ESTILO, INFORME));
+
+CREATE TABLE ZI_INFORMES (INFORME varchar(10) NOT NULL PRIMARY KEY, NOMBRE varchar(50), CAPITULO varchar(50),
+    IMPRESORA varchar(50), N_COPIAS int, CONDICION varchar(255), CONEXION varchar(255), X_INI decimal(8,2),
+    Y_INI decimal(8,2), COEF_X decimal(8,4), COEF_Y decimal(8,4), PAPEL varchar(50), ALTO_PAPEL decimal(8,4),
+    ANCHO_PAPEL decimal(8,4), ORIENTACION int, CALIDAD int, ACCION_OK varchar(255), ACCION_KO varchar(255),
+    IMPRESORA2 varchar(50), IMPRESORA3 varchar(50), IMPRESORA4 varchar(50), IMPRESORA5 varchar(50), MOTOR varchar(7));
+
+CREATE TABLE ZI_OBJETOS (INFORME varchar(10) NOT NULL, SECCION int NOT NULL, OBJETO int NOT NULL, ORDEN int,
+    TIPO varchar(1), VALOR ntext, FORMATO varchar(50), ESTILO varchar(10), [SQL] varchar(255), LONG_CM decimal(8,2),
+    ALINEACION varchar(1), X1 decimal(8,2), Y1 decimal(8,2), X2 decimal(8,2), Y2 decimal(8,2), Y_MAX decimal(8,2),
+    INC_Y_PANTALLA decimal(8,2), GROSOR int, OMITIR_CERO int, COLOR int, COLOR_NEG int, DESP_SUBSECCION bit,
+    COND_IMPR varchar(255), AJUSTAR bit, COPIA varchar(10), MULTILINEA bit, NO_INCREMENTA_Y bit, SOLO_PRIMERA_LINEA bit,
+    PRIMERA_LINEA_DE_LA_PAGINA bit, SOLO_ULTIMA_LINEA bit, GIRO float, VARIABLE varchar(10),
+    PRIMARY KEY (INFORME, SECCION, OBJETO));
+
+CREATE TABLE ZI_RECURSOS (INFORME varchar(10) NOT NULL, SECCION int NOT NULL, OBJETO int NOT NULL, RECURSO int NOT NULL,
+    TIPO varchar(20), NOMBRE varchar(50), VALOR ntext, PRIMARY KEY (INFORME, SECCION, OBJETO, RECURSO));
+
+CREATE TABLE ZI_SECCIONES (INFORME varchar(10) NOT NULL, SECCION int NOT NULL, NOMBRE varchar(50), ORDEN_SECCION int,
+    PAGINAS varchar(1), LINEAS int, SALTO_LINEA decimal(8,4), INCR_X decimal(8,4), X_INI decimal(8,2), Y_INI decimal(8,2),
+    INCR_Y_INI decimal(8,2), X_MAX decimal(8,2), Y_MAX decimal(8,2), CAMPOS text, TABLAS varchar(255), RELACION varchar(255),
+    CONDICION varchar(255), AGRUPACION varchar(255), ORDEN varchar(255), SUBSECCION int, VARIABLES varchar(255),
+    SUBSECCION2 int, VARIABLES2 varchar(255), SUBSECCION3 int, VARIABLES3 varchar(255), SUBSECCION4 int,
+    VARIABLES4 varchar(255), SUBSECCION5 int, VARIABLES5 varchar(255), CH_DISTINCT int, LIN_SALTA_PAG int, SALTO_PAG int,
+    CAMPO_UNICO varchar(50), PREGUNTAR_COLUMNA int, PREGUNTAR_LINEA int, TIPO_COORDENADAS varchar(1), SUBINFORME varchar(10),
+    VAR_SUBINFORME varchar(255), ISQL text, SS1_OMITIR_CONDI bit, SS2_OMITIR_CONDI bit, SS3_OMITIR_CONDI bit,
+    SS4_OMITIR_CONDI bit, SS5_OMITIR_CONDI bit, OMITIR_CONDICION bit, PRIMARY KEY (INFORME, SECCION));
+
+CREATE TABLE ZI_TABLAS (INFORME varchar(10) NOT NULL, TABLA varchar(50) NOT NULL, ALIAS varchar(50), RELACION varchar(200),
+    PRIMARY KEY (INFORME, TABLA));
+
+CREATE TABLE ZI_VARIABLES (INFORME varchar(10) NOT NULL, ORDEN int NOT NULL, DESCRIPCION varchar(50), TIPO varchar(1),
+    CH_REQUERIDO int, FORMATO varchar(15), VALOR_MINIMO varchar(25), VALOR_MAXIMO varchar(25), ORIGEN varchar(255),
+    CH_MULTISELECCION int, VALORES_POSIBLES varchar(255), VALOR_DEFECTO varchar(30), PRIMARY KEY (INFORME, ORDEN));
 
 CREATE TABLE ZX_Campos (
     Plantilla varchar(50) NOT NULL,
