@@ -117,6 +117,27 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub RamasDeUnRol_SeGuardanParaElRolElegidoEnLaLista()
+        Using b As New Base
+            b.Sql("INSERT INTO S_Roles (IdAplicacion, Rol, Nombre) VALUES (" & b.Auth.IdAplicacion & ", 'SUPERV', 'Supervisor')")
+            Dim f = CType(b.Mostrar(New RalvaVel.frmAdminRamas(b.Auth)), RalvaVel.frmAdminRamas)
+            Dim roles = CType(Miembro(f, "LUE_Roles"), DevExpress.XtraEditors.SearchLookUpEdit)
+            Dim lista = roles.Controls.OfType(Of ComboBox).Single     ' the role chosen in the box, as with the mouse
+            lista.SelectedIndex = lista.Items.IndexOf("SUPERV")
+            Pausa()
+            Dim usuarios = CType(Miembro(f, "TreeListRamas"), DevExpress.XtraTreeList.TreeList).Nodes(0).Nodes(0)
+            Assert.Equal(False, usuarios("Check"))
+            usuarios("Check") = True
+            Using c As New Cerrador
+                CType(Miembro(f, "Bt_Guardar"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                Pausa()
+            End Using
+            Assert.Equal("SUPERV", roles.Text)
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM S_RamasRol RR JOIN S_Roles R ON R.IdRol = RR.IdRol WHERE R.Rol = 'SUPERV' AND RR.IdRama = " & b.IdRama("Usuarios")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Parametros_ElValorMasConcretoYElQueSeCreaParaTodos()
         Using b As New Base
             Dim a = b.Auth

@@ -400,7 +400,7 @@ namespace DevExpress.XtraEditors
             Sync(() =>
             {
                 var rows = Properties.Rows; int idx = -1;
-                if (rows != null) for (int i = 0; i < rows.Count; i++) if (RepositoryItemLookUpEditBase.SameValue(Properties.GetField(rows[i], Properties.ValueMember), EditValue)) { idx = i; break; }
+                if (rows != null) for (int i = 0; i < rows.Count; i++) if (Properties.IsRowOf(rows[i], EditValue)) { idx = i; break; }
                 if (idx >= Combo.Items.Count) OnPropertiesChanged();
                 if (Combo.SelectedIndex != idx) Combo.SelectedIndex = idx;
                 if (idx < 0 && Style == ComboBoxStyle.DropDown) Combo.Text = "";

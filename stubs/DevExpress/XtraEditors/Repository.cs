@@ -181,16 +181,26 @@ namespace DevExpress.XtraEditors.Repository
         }
         internal static bool SameValue(object a, object b)
         {
+            if (a is System.Data.DataRowView va) a = va.Row;
+            if (b is System.Data.DataRowView vb) b = vb.Row;
             if (a == null || a is DBNull) return b == null || b is DBNull;
             if (b == null || b is DBNull) return false;
             if (Equals(a, b)) return true;
             try { if (a is IConvertible && b is IConvertible && !(a is string) && !(b is string)) return Convert.ToDecimal(a) == Convert.ToDecimal(b); } catch { }
-            return string.Equals(Convert.ToString(a), Convert.ToString(b));
+            // rows and other objects are the same only as themselves, not by their type name
+            return (a is IConvertible && b is IConvertible || a is string || b is string) && string.Equals(Convert.ToString(a), Convert.ToString(b));
+        }
+        /// <summary>Whether a row of the data source is the one of this value: without ValueMember the value is the row, found by its KeyMember.</summary>
+        internal bool IsRowOf(object row, object value)
+        {
+            if (ValueMember == "" && !string.IsNullOrEmpty(KeyMember) && value != null && !(value is DBNull) && !(value is IConvertible))
+                return SameValue(GetField(row, KeyMember), GetField(value, KeyMember));
+            return SameValue(GetField(row, ValueMember), value);
         }
         public object GetRowByKeyValue(object keyValue)
         {
             var rows = Rows; if (rows == null) return null;
-            foreach (var r in rows) if (SameValue(GetField(r, ValueMember), keyValue)) return r;
+            foreach (var r in rows) if (IsRowOf(r, keyValue)) return r;
             return null;
         }
         public override string GetDisplayText(object editValue)
