@@ -62,4 +62,35 @@ Public Class BotonesTests
         End Using
     End Sub
 
+    ' Editar with the current cell's editor open (the cell clicked a second time): the record is
+    ' saved and the list shows it again.
+    <Fact>
+    Public Sub EditarConLaCeldaEnEdicionGrabaYRellenaLaLista()
+        Using b As New Base
+            b.Clientes.Nuevo({"Codigo", "Nombre"}, {"C001", "Uno"})
+            Using padre As New Form With {.IsMdiContainer = True}
+                padre.Show()
+                Dim f As FMaestro = CType(b.Clientes.WinPantallaMaestro(padre, ""), FMaestro)
+                f.CargarFormulario()
+                Dim celdas = f.StrGrid.Grid.Controls.OfType(Of DataGridView).Single
+                celdas.CurrentCell = celdas.Rows(0).Cells(0)
+                Assert.True(celdas.BeginEdit(True))
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       Dim fe As FEdicion = b.Clientes.WinForm_Edicion
+                                       If fe Is Nothing OrElse Not fe.Visible Then Return
+                                       t.Stop()
+                                       fe.DimeControl("Nombre").Text = "Uno bis"
+                                       fe.StrLayout.HayCambios = True
+                                       fe.StrLayout.PulsarAceptar()
+                                   End Sub
+                t.Start()
+                Item(f, "TSB_Editar").PerformClick()
+                Assert.Equal("Uno bis", b.Clientes.DimeNombre("C001"))
+                Assert.Equal(1, f.StrGrid.GridV.RowCount)
+                Assert.Equal("Uno bis", f.StrGrid.GridV.GetRowCellValue(0, "Nombre"))
+            End Using
+        End Using
+    End Sub
+
 End Class

@@ -259,6 +259,7 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             var g = Grid; if (g == null || updating > 0) return;
             var props = Source != null ? ListBindingHelper.GetListItemProperties(Source.DataSource) : null;
+            if (g.IsCurrentCellInEditMode) g.EndEdit(); // an open cell editor is closed before its column goes
             g.Columns.Clear();
             foreach (var c in VisibleColumnsOrdered())
             {
