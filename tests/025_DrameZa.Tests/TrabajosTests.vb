@@ -27,6 +27,33 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub Impresora_ImprimeCadaTextoEntero()
+        Using b As New Base
+            b.Fila("CLIENTES", {"COD", "NOMBRE", "IMPORTE"}, {"C9", "Salazones Villanueva del Arzobispo", 10})
+            Dim desde = Date.Now.AddSeconds(-1)
+            Dim ci As New ControlImpresion(b.Db)
+            ci.NuevoDocumento("CLI", "COD='C9'")
+            ci.ImprimeDocumentos(New ControlImpresion.ConfiguracionImpresion With {.MostrarEstado = False})
+            ' The words of the PDF the CUPS-PDF printer writes for this print.
+            Dim palabras As New List(Of String)
+            For i = 1 To 150
+                For Each pdf In Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*.pdf").Where(Function(a) File.GetLastWriteTime(a) >= desde)
+                    Try
+                        Using d = UglyToad.PdfPig.PdfDocument.Open(pdf)
+                            Dim p = d.GetPages.SelectMany(Function(x) x.GetWords).Select(Function(w) w.Text).ToList
+                            If p.Contains("Salazones") Then palabras = p
+                        End Using
+                    Catch ex As Exception   ' still being written
+                    End Try
+                Next
+                If palabras.Count > 0 Then Exit For
+                Threading.Thread.Sleep(200)
+            Next
+            Assert.Contains("Arzobispo", palabras)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub VistaPrevia_MuestraCadaPagina()
         Using b As New Base
             Dim ci As New ControlImpresion(b.Db)
