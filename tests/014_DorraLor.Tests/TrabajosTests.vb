@@ -120,4 +120,35 @@ Public Class TrabajosTests
         Assert.Equal(0, db.A_Integer(db.DimeValorCampo("SELECT COUNT(*) FROM G_LOG WHERE FECHA<'2021-01-01'")))
     End Sub
 
+    ' The pivot table's Gráfico: a bar a row, as high as its amount, and again when the amount changes.
+    <Fact>
+    Public Sub TablaDinamicaMuestraSuGraficoDeLosImportes()
+        Dim dt = NuevaDb("t_grafico").DataTable("SELECT Codigo, Importe FROM T_Prueba ORDER BY Codigo", Nothing, "Table", False)
+        Dim f As New FTablaDinamica("Importes", dt)
+        Mostrar(f)
+        CType(Ctl(f, "BGrafico"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+        Pausa()
+        Dim grafico = CType(Ctl(Application.OpenForms.OfType(Of FGrafico).Single, "ChartControl1"), DevExpress.XtraCharts.ChartControl)
+        Dim barras = Function()
+                         Dim ms As New IO.MemoryStream
+                         grafico.ExportToImage(ms, Drawing.Imaging.ImageFormat.Png)
+                         Dim bmp As New Drawing.Bitmap(ms)
+                         Dim altos As New List(Of Integer)
+                         Dim enBarra = False
+                         For x = 0 To bmp.Width - 1
+                             Dim alto = Enumerable.Range(0, bmp.Height).Count(Function(y) bmp.GetPixel(x, y).ToArgb = Drawing.Color.SteelBlue.ToArgb)
+                             If alto > 0 AndAlso Not enBarra Then altos.Add(alto)
+                             enBarra = alto > 0
+                         Next
+                         Return altos
+                     End Function
+        Dim h = barras()                               ' A1 12.5, A2 3.2, B1 0.75, B2 25, C1 1.1
+        Assert.Equal(5, h.Count)
+        Assert.InRange(h(0) / h(3), 0.45, 0.55)
+        dt.Rows(0)("Importe") = 25
+        h = barras()
+        Assert.InRange(h(0) / h(3), 0.95, 1.05)
+        f.Close()
+    End Sub
+
 End Class

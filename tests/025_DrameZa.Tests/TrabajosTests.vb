@@ -54,6 +54,25 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub Grafico_DibujaLasBarrasDeSuConsulta()
+        Using b As New Base
+            b.Objeto(1, 2, "G", "SELECT NOMBRE, IMPORTE FROM CLIENTES", 2, 3, 12, 9)
+            Dim archivo As String = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString("N") & ".pdf")
+            Dim ci As New ControlImpresion(b.Db)
+            ci.NuevoDocumento("CLI", "COD='C1'")
+            ci.ImprimeDocumentos(New ControlImpresion.ConfiguracionImpresion With {.GenerarPdf = True, .ArchivoPdf = archivo})
+            Using d = UglyToad.PdfPig.PdfDocument.Open(archivo), pagina As New Drawing.Bitmap(New MemoryStream(d.GetPage(1).GetImages.First.RawBytes.ToArray))
+                ' The bars are the page's only colour: blue columns within the chart's box.
+                Dim azules = Enumerable.Range(0, pagina.Width \ 4).Sum(Function(x) Enumerable.Range(0, pagina.Height \ 4).Count(Function(y)
+                                                                                                                          Dim c = pagina.GetPixel(x * 4, y * 4)
+                                                                                                                          Return CInt(c.B) - c.R > 60
+                                                                                                                      End Function))
+                Assert.True(azules > 500, azules & " puntos azules")
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub VistaPrevia_MuestraCadaPagina()
         Using b As New Base
             Dim ci As New ControlImpresion(b.Db)
