@@ -10,6 +10,18 @@ Partial Public Class FMain
 
 #Region "Dibujar"
     ''' <summary>
+    ''' A text at a point in millimetres of the surface (page unit mm, turned by its transform), drawn
+    ''' in pixels: Mono's System.Drawing places text in pixels whatever the page unit, which left each
+    ''' object's text away from the box that is picked and dragged.
+    ''' </summary>
+    Private Shared Sub Texto(superficie As Graphics, texto As String, fuente As Font, pincel As Brush, x As Single, y As Single)
+        Dim k As Single = superficie.DpiX / 25.4F
+        superficie.PageUnit = GraphicsUnit.Pixel
+        superficie.DrawString(texto, fuente, pincel, x * k, y * k)
+        superficie.PageUnit = GraphicsUnit.Millimeter
+    End Sub
+
+    ''' <summary>
     ''' Renders a section into Imagen at PP1's client size, with coordinates in cm and the page unit
     ''' in mm. It returns False when there is no report or the section is 0.
     ''' </summary>
@@ -125,7 +137,7 @@ Partial Public Class FMain
                 Next
                 X_Cm = (X * 10)
                 SuperficieTrabajo.DrawLine(Pluma, X_Cm, 0, X_Cm, 5)
-                SuperficieTrabajo.DrawString(Format((X + HS1.Value), ""), Fuente, Pluma.Brush, X_Cm, 3)
+                Texto(SuperficieTrabajo, Format((X + HS1.Value), ""), Fuente, Pluma.Brush, X_Cm, 3)
 
             Next
 
@@ -149,7 +161,7 @@ Partial Public Class FMain
                 Next
                 Z = (Alt * 10)
                 SuperficieTrabajo.DrawLine(Pluma, 0, Z, 5, Z)
-                SuperficieTrabajo.DrawString(Format(Alt + VS1.Value, ""), Fuente, Pluma.Brush, 3, Z)
+                Texto(SuperficieTrabajo, Format(Alt + VS1.Value, ""), Fuente, Pluma.Brush, 3, Z)
 
             Next
 
@@ -415,7 +427,7 @@ Partial Public Class FMain
                     Pluma.Width = 0
                     DibujarRectanguloObjeto(Superficie, Gris, Tipo, XSuma, YSuma, X2Suma, Y2Suma, Rellenar, ColorRelleno)
                     If valor <> "" Then
-                        Superficie.DrawString(valor, Fuente, Pluma.Brush, CSng(XSuma * 10), CSng(YSuma * 10))
+                        Texto(Superficie, valor, Fuente, Pluma.Brush, CSng(XSuma * 10), CSng(YSuma * 10))
                     End If
                 Case "T", "F", "P"  'TextoFijo, Texto,Página
                     ' When set, the box given by the caller is used as is, with no measuring or
@@ -444,7 +456,7 @@ Partial Public Class FMain
                         DibujarRectanguloObjeto(Superficie, Gris, Tipo, XSuma, YSuma, X2Suma, Y2Suma, Rellenar, ColorRelleno)
 
                         If valor <> "" Then
-                            Superficie.DrawString(valor, Fuente, Pluma.Brush, CSng(XSuma * 10), CSng(YSuma * 10))
+                            Texto(Superficie, valor, Fuente, Pluma.Brush, CSng(XSuma * 10), CSng(YSuma * 10))
                         End If
                     End If
 
@@ -483,7 +495,7 @@ Partial Public Class FMain
 
                             End If
                         End If
-                        Superficie.DrawString(valor2, Fuente, Pluma.Brush, CSng(XSuma * 10), CSng(YSuma * 10))
+                        Texto(Superficie, valor2, Fuente, Pluma.Brush, CSng(XSuma * 10), CSng(YSuma * 10))
                     End If
 
 
@@ -498,7 +510,7 @@ Partial Public Class FMain
             If verOrden Then
                 Dim Fuente2 As New Font("Verdana", 7)
                 ' The order number sits 3.5 mm above the object's top-left corner.
-                Superficie.DrawString(orden.ToString, Fuente2, Brushes.Red, CSng(XSuma * 10), CSng((YSuma * 10) - 3.5))
+                Texto(Superficie, orden.ToString, Fuente2, Brushes.Red, CSng(XSuma * 10), CSng((YSuma * 10) - 3.5))
             End If
 
             ' Add the scroll back so the caller receives unscrolled coordinates.

@@ -27,6 +27,28 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub Diseno_CampoNuevoSeMueveDesdeSuTextoADondeSeSuelta()
+        Using b As New Base
+            Dim f As New FMain(b.Db, "CLI")
+            f.Show()
+            f.TSeccion.Text = "2"
+            Base.Cuando("FSeleccion", Sub(s) s.AcceptButton.PerformClick())    ' the first field, COD
+            Base.Controles(f).OfType(Of Button).Single(Function(c) c.Name = "BObjCampo").PerformClick()
+            ' The new field stands at 1,1 cm: its text is drawn in its box (1-2 cm, 1-1.6 cm), where it is picked.
+            Dim imagen = CType(GetType(FMain).GetField("Imagen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Drawing.Bitmap)
+            Dim pp1 = Base.Controles(f).OfType(Of PictureBox).Single(Function(c) c.Name = "PP1")
+            Dim cm = Function(v As Double) CInt(v * pp1.CreateGraphics.DpiX / 2.54)
+            Dim texto = (From x In Enumerable.Range(cm(1) + 2, cm(1) - 4), y In Enumerable.Range(cm(1) + 2, cm(0.6) - 4)
+                         Where imagen.GetPixel(x, y).GetBrightness < 0.3 Select New Drawing.Point(x, y)).First
+            Dim raton = Sub(evento As String, x As Integer, y As Integer) GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pp1, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+            raton("OnMouseDown", texto.X, texto.Y)
+            raton("OnMouseUp", texto.X + cm(2), texto.Y + cm(3))
+            Assert.Equal("3|4", b.Db.DimeValorCampo("SELECT X1 || '|' || Y1 FROM ZI_OBJETOS WHERE INFORME='CLI' AND SECCION=2 AND VALOR='COD' AND OBJETO=4"))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Impresora_ImprimeCadaTextoEntero()
         Using b As New Base
             b.Fila("CLIENTES", {"COD", "NOMBRE", "IMPORTE"}, {"C9", "Salazones Villanueva del Arzobispo", 10})
