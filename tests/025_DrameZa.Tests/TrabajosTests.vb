@@ -27,6 +27,74 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub Diseno_CampoNuevoSeMueveDesdeSuTextoADondeSeSuelta()
+        Using b As New Base
+            Dim f As New FMain(b.Db, "CLI")
+            f.Show()
+            f.TSeccion.Text = "2"
+            Base.Cuando("FSeleccion", Sub(s) s.AcceptButton.PerformClick())    ' the first field, COD
+            Base.Controles(f).OfType(Of Button).Single(Function(c) c.Name = "BObjCampo").PerformClick()
+            ' The new field stands at 1,1 cm: its text is drawn in its box (1-2 cm, 1-1.6 cm), where it is picked.
+            Dim imagen = CType(GetType(FMain).GetField("Imagen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Drawing.Bitmap)
+            Dim pp1 = Base.Controles(f).OfType(Of PictureBox).Single(Function(c) c.Name = "PP1")
+            Dim cm = Function(v As Double) CInt(v * pp1.CreateGraphics.DpiX / 2.54)
+            Dim texto = (From x In Enumerable.Range(cm(1) + 2, cm(1) - 4), y In Enumerable.Range(cm(1) + 2, cm(0.6) - 4)
+                         Where imagen.GetPixel(x, y).GetBrightness < 0.3 Select New Drawing.Point(x, y)).First
+            Dim raton = Sub(evento As String, x As Integer, y As Integer) GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pp1, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+            raton("OnMouseDown", texto.X, texto.Y)
+            raton("OnMouseUp", texto.X + cm(2), texto.Y + cm(3))
+            Assert.Equal("3|4", b.Db.DimeValorCampo("SELECT X1 || '|' || Y1 FROM ZI_OBJETOS WHERE INFORME='CLI' AND SECCION=2 AND VALOR='COD' AND OBJETO=4"))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Impresora_ImprimeCadaTextoEntero()
+        Using b As New Base
+            b.Fila("CLIENTES", {"COD", "NOMBRE", "IMPORTE"}, {"C9", "Salazones Villanueva del Arzobispo", 10})
+            Dim desde = Date.Now.AddSeconds(-1)
+            Dim ci As New ControlImpresion(b.Db)
+            ci.NuevoDocumento("CLI", "COD='C9'")
+            ci.ImprimeDocumentos(New ControlImpresion.ConfiguracionImpresion With {.MostrarEstado = False})
+            ' The words of the PDF the CUPS-PDF printer writes for this print.
+            Dim palabras As New List(Of String)
+            For i = 1 To 150
+                For Each pdf In Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*.pdf").Where(Function(a) File.GetLastWriteTime(a) >= desde)
+                    Try
+                        Using d = UglyToad.PdfPig.PdfDocument.Open(pdf)
+                            Dim p = d.GetPages.SelectMany(Function(x) x.GetWords).Select(Function(w) w.Text).ToList
+                            If p.Contains("Salazones") Then palabras = p
+                        End Using
+                    Catch ex As Exception   ' still being written
+                    End Try
+                Next
+                If palabras.Count > 0 Then Exit For
+                Threading.Thread.Sleep(200)
+            Next
+            Assert.Contains("Arzobispo", palabras)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Grafico_DibujaLasBarrasDeSuConsulta()
+        Using b As New Base
+            b.Objeto(1, 2, "G", "SELECT NOMBRE, IMPORTE FROM CLIENTES", 2, 3, 12, 9)
+            Dim archivo As String = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString("N") & ".pdf")
+            Dim ci As New ControlImpresion(b.Db)
+            ci.NuevoDocumento("CLI", "COD='C1'")
+            ci.ImprimeDocumentos(New ControlImpresion.ConfiguracionImpresion With {.GenerarPdf = True, .ArchivoPdf = archivo})
+            Using d = UglyToad.PdfPig.PdfDocument.Open(archivo), pagina As New Drawing.Bitmap(New MemoryStream(d.GetPage(1).GetImages.First.RawBytes.ToArray))
+                ' The bars are the page's only colour: blue columns within the chart's box.
+                Dim azules = Enumerable.Range(0, pagina.Width \ 4).Sum(Function(x) Enumerable.Range(0, pagina.Height \ 4).Count(Function(y)
+                                                                                                                          Dim c = pagina.GetPixel(x * 4, y * 4)
+                                                                                                                          Return CInt(c.B) - c.R > 60
+                                                                                                                      End Function))
+                Assert.True(azules > 500, azules & " puntos azules")
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub VistaPrevia_MuestraCadaPagina()
         Using b As New Base
             Dim ci As New ControlImpresion(b.Db)
