@@ -1,4 +1,4 @@
-' What 027 calls and 004 lacks: the equivalences between a code of another system and ours,
+' What 027 calls: the equivalences between a code of another system and ours,
 ' which are the alternative codes of the masters (Equivalencias = CodigosAlternativos).
 Partial Public Class __Conexion
 

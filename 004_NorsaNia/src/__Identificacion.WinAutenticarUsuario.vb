@@ -1,4 +1,4 @@
-' What 027 calls and 004 lacks: the sign-in dialog with a user proposed (a locked session, a
+' What 027 calls: the sign-in dialog with a user proposed (a locked session, a
 ' change of user), the password asked again.
 Partial Public Class __Identificacion
 

@@ -1,4 +1,4 @@
-' What 027 calls and 004 lacks: the signatures of a document as a whole (whether it has any,
+' What 027 calls: the signatures of a document as a whole (whether it has any,
 ' deleting or cancelling them), the profiles still to sign, and the signing of several
 ' documents by the user with his PIN (S_Usuarios.Pin).
 Partial Public Class __PIN

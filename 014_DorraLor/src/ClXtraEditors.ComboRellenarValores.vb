@@ -1,4 +1,4 @@
-' What 027 calls and 014 lacks: a combo filled with a list of values and nothing else said
+' What 027 calls: a combo filled with a list of values and nothing else said
 ' (fixed list, not editable).
 Partial Public Class ClXtraEditors
 

@@ -1,4 +1,4 @@
-' What 027 calls and 014 lacks: the value of a column of the row in focus (Nothing: its first
+' What 027 calls: the value of a column of the row in focus (Nothing: its first
 ' column, the row's code), "" when no row is in focus.
 Partial Public Class XtraGridManager
 

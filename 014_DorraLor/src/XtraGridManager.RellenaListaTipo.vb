@@ -1,4 +1,4 @@
-' What 027 calls and 014 lacks: filling the list of a query under the list type and code whose
+' What 027 calls: filling the list of a query under the list type and code whose
 ' layout and formats apply (TipoLista, CodigoLista).
 Partial Public Class XtraGridManager
 

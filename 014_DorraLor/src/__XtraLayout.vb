@@ -2,7 +2,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraLayout
 
 ''' <summary>
-''' What 027's weighing screens call and 014 lacks: a layout filled with one button per row of a
+''' What 027's weighing screens call: a layout filled with one button per row of a
 ''' table (touch screens), the buttons of a previous fill taken away first.
 ''' </summary>
 Public Class __XtraLayout

@@ -1,4 +1,4 @@
-' What 027 calls and 028 lacks: changing a field on the articles chosen in a list, and the Excel
+' What 027 calls: changing a field on the articles chosen in a list, and the Excel
 ' exports (UT_Excelerator, 004's __Excelerator) of a sales delivery note and of a batch.
 Partial Public Class __Core
     Partial Public Class __Empresa

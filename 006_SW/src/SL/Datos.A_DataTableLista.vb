@@ -2,7 +2,7 @@ Imports System.Reflection
 
 Namespace SL
 
-' What 027 calls and 006 lacks: a table made from a list of records (a column for each public
+' What 027 calls: a table made from a list of records (a column for each public
 ' field or property of T, a row for each item), Nothing for no list.
 Partial Public Class Datos
 

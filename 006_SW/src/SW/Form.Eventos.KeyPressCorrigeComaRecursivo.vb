@@ -2,7 +2,7 @@ Imports WF = System.Windows.Forms
 
 Namespace SW.Form
 
-    ' What 027 calls and 006 lacks: the decimal-separator correction of a container, saying
+    ' What 027 calls: the decimal-separator correction of a container, saying
     ' whether the text boxes inside it are included.
     Partial Public Class __Eventos
 

@@ -1,6 +1,6 @@
 Namespace SW
 
-' What 027's touch screens call and 006 lacks: the input box asked from a touch screen (the
+' What 027's touch screens call: the input box asked from a touch screen (the
 ' last argument). The on-screen keyboard of the touch terminals is not rebuilt here: the same
 ' box is shown, which the terminal's own keyboard fills.
 Partial Public Class Util

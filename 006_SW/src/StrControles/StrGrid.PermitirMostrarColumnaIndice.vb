@@ -2,7 +2,7 @@ Imports WF = System.Windows.Forms
 
 Namespace StrControles
 
-' What 027 calls and 006 lacks: whether one column of the grid may be shown (False hides it and
+' What 027 calls: whether one column of the grid may be shown (False hides it and
 ' keeps it hidden), beside the grid-wide PermitirMostrarColumna.
 Partial Public Class StrDataGr
 

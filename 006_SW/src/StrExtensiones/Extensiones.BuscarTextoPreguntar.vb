@@ -2,7 +2,7 @@ Imports System.Runtime.CompilerServices
 
 Namespace StrExtensiones
 
-' What 027 calls and 006 lacks: a list's search that asks for the text (the search menu), and
+' What 027 calls: a list's search that asks for the text (the search menu), and
 ' the search of the same text again from the next item (search next), beside BuscarTexto with
 ' the text given.
 Partial Public Module ExtensionesControles

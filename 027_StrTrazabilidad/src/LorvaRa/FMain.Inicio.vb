@@ -1,6 +1,6 @@
 Namespace LorvaRa
 
-    ' What the first commit's FMain calls and lacks: its start (the program's options through
+    ' What FMain calls: its start (the program's options through
     ' ModInicio.IniciarPrograma, then menus and status bar), the menus of the masters and of the
     ' user, the status bar with the session's data, and the kinds of location labels.
     Partial Public Class FMain

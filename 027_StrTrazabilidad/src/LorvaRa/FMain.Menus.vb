@@ -2,7 +2,7 @@ Imports StrTrazabilidad.StrT
 
 Namespace LorvaRa
 
-    ' The FMain menu items that the first commit names and leaves without a handler: each opens
+    ' The handlers of FMain's menu items: each opens
     ' what its name says, through the screens and calls that its neighbouring items use.
     Partial Public Class FMain
 

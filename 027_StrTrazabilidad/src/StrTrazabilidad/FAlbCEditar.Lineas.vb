@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FAlbCEditar calls and lacks: the edit permission, the flag of the
+    ' What FAlbCEditar calls: the edit permission, the flag of the
     ' filter button placed once in the lines' grid, and the drop-down of the articles that match.
     Partial Friend Class FAlbCEditar
 

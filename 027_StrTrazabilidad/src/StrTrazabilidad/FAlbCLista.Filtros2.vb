@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' The supplier filters of FAlbCLista that FAlbCLista.Proveedor.vb leaves unjoined: the type's
+    ' The supplier filters of FAlbCLista beside those of FAlbCLista.Proveedor.vb: the type's
     ' name beside its box is that of the code it was found for, and the centre (hidden in the
     ' designer with its label) is shown only for one supplier, as the sales comparisons do.
     Partial Friend Class FAlbCLista

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FAlbCLista calls and lacks: the filters that apply only to closed
+    ' What FAlbCLista calls: the filters that apply only to closed
     ' (received) delivery notes are shown only when the list may hold them.
     Partial Friend Class FAlbCLista
 

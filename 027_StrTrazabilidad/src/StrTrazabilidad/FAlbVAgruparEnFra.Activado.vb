@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FAlbVAgruparEnFra reads and lacks: the flag of its first activation
+    ' What FAlbVAgruparEnFra reads: the flag of its first activation
     ' and the total of the delivery notes chosen to invoice.
     Partial Friend Class FAlbVAgruparEnFra
 

@@ -3,7 +3,7 @@ Imports StrTrazabilidad.StrT
 
 Namespace StrTrazabilidad
 
-    ' The handlers of FAlbVAgruparEnFra that the first commit names and lacks: invoicing the
+    ' The handlers of FAlbVAgruparEnFra: invoicing the
     ' delivery notes of the lower list (one invoice per customer, centre, note or order number, or
     ' as each customer's billing type says), and the options that show or hide their boxes.
     Partial Friend Class FAlbVAgruparEnFra

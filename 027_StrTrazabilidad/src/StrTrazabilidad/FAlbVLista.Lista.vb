@@ -2,7 +2,7 @@ Imports SW.Form.Control.LV
 
 Namespace StrTrazabilidad
 
-    ' What the first commit's FAlbVLista calls and lacks: the company it lists, the filter of its
+    ' What FAlbVLista calls: the company it lists, the filter of its
     ' boxes, the list itself and the summaries by customer.
     Partial Public Class FAlbVLista
 

@@ -1,7 +1,7 @@
 Namespace StrTrazabilidad
 
-    ' The handlers of FArticulosEditar's pick buttons and combos that the first commit names and
-    ' nothing joined. A combo changed once the data are in (RellenarDatos makes _FormDatos) turns
+    ' The handlers of FArticulosEditar's pick buttons and combos. A combo changed once the data are in
+    ' (RellenarDatos makes _FormDatos) turns
     ' red: GrabarDatos saves the combos that are red.
     Partial Class FArticulosEditar
 

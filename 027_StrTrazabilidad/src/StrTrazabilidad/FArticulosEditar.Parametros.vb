@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FArticulosEditar reads and lacks: the article settings it reads once
+    ' What FArticulosEditar reads: the article settings it reads once
     ' for every later opening, and the handler that shows the purchase VAT type chosen.
     Partial Public Class FArticulosEditar
 

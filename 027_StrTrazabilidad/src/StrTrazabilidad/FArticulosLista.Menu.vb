@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FArticulosLista calls and lacks: a menu's entries shown as a pop-up
+    ' What FArticulosLista calls: a menu's entries shown as a pop-up
     ' over a control (the classification tree's right click).
     Partial Public Class FArticulosLista
 

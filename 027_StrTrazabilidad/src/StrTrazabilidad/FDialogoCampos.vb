@@ -1,7 +1,7 @@
 Namespace StrTrazabilidad
     ''' <summary>
-    ''' The plain dialog of the screens written for this program where the first commit lacked
-    ''' them: labelled fields one under another, Aceptar and Cancelar. Aceptar closes with OK when
+    ''' The plain dialog that the program's simple entry windows derive from: labelled
+    ''' fields one under another, Aceptar and Cancelar. Aceptar closes with OK when
     ''' the derived window's Aceptar accepts.
     ''' </summary>
     Public Class FDialogoCampos

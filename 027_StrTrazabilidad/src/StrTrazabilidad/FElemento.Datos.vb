@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FElemento lacks: its designer's controls made, the element Id of the
+    ' What FElemento does: its designer's controls made, the element Id of the
     ' table z_Tabla (ELEM_RECEPCION when none is given) read into the fields (each field's Tag
     ' names its column), the fields changed saved when accepted, and its buttons.
     Partial Public Class FElemento

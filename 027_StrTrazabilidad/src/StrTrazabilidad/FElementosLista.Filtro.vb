@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FElementosLista calls and lacks: the condition of its filter boxes
+    ' What FElementosLista calls: the condition of its filter boxes
     ' on the elements' table (alias P), without WHERE.
     Partial Public Class FElementosLista
 

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FFra and its callers use and it lacks: the invoice read into the
+    ' What FFra and its callers use: the invoice read into the
     ' form, its header saved (a new invoice gets its code from Doc.Fra.DimeNuevoCodigo), the
     ' totals recalculated and the invoice printed.
     Partial Public Class FFra

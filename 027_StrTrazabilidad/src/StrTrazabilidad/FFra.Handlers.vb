@@ -2,7 +2,7 @@ Imports SW.Util
 
 Namespace StrTrazabilidad
 
-    ' The handlers of FFra that the first commit names and lacks: the header saved before the
+    ' The handlers of FFra: the header saved before the
     ' lines are entered (F4), a new line through FFraLinea, a line deleted (F6), the totals
     ' recalculated, the invoice printed, a new due date, and the boxes of the header.
     Partial Public Class FFra

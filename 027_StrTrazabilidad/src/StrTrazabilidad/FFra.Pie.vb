@@ -2,7 +2,7 @@ Imports SW.Util
 
 Namespace StrTrazabilidad
 
-    ' The buttons and menu items of FFra that the first commit names and nothing joined: the
+    ' The buttons and menu items of FFra: the
     ' delivery notes imported into the invoice, the header, details and VAT summary edited, and
     ' the foot (VAT summary and due dates) shown.
     Partial Public Class FFra

@@ -3,7 +3,7 @@ Imports StrTrazabilidad.StrT
 
 Namespace StrTrazabilidad
 
-    ' The handlers of FFrasLista that the first commit names and lacks: the list of the sales or
+    ' The handlers of FFrasLista: the list of the sales or
     ' purchase invoices (header table of the side, filtered by series, third party, dates and
     ' state), and its buttons and menu items that act on the invoice in focus or the selection
     ' through Doc.Fra.

@@ -3,7 +3,7 @@ Imports StrTrazabilidad.StrT
 
 Namespace StrTrazabilidad
 
-    ' The menu items and boxes of FFrasLista that the first commit names and nothing joined: each
+    ' The menu items and boxes of FFrasLista: each
     ' calls what Doc.Fra, Datos and the Core already hold for it, on the invoice in focus or the
     ' selection.
     Partial Class FFrasLista

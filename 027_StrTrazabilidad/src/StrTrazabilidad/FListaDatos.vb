@@ -1,7 +1,7 @@
 Namespace StrTrazabilidad
     ''' <summary>
-    ''' The plain list window of the screens written for this program where the first commit
-    ''' lacked them: the rows of a query (values as parameters), refreshed on demand. With Tabla set,
+    ''' The plain list window that the program's simple list windows derive from: the
+    ''' rows of a query (values as parameters), refreshed on demand. With Tabla set,
     ''' its rows can be added, edited and deleted (the first column identifies a row); Nuevo
     ''' replaces the new-row step when given. A derived window builds its query in Preparar, from
     ''' the values its caller set before showing it.

@@ -2,7 +2,7 @@ Imports StrExtensiones
 
 Namespace StrTrazabilidad
 
-    ' More of what the first commit's FMatVClasificacion names and joins to nothing: the net after
+    ' More handlers of FMatVClasificacion: the net after
     ' the chilling shrink, the price or lump sum, the internal grade, the age, the large-type data,
     ' the counters, the lot's animals, the moves between animals and between fields.
     Partial Public Class FMatVClasificacion

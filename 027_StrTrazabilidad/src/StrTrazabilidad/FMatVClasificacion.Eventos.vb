@@ -3,7 +3,7 @@ Imports CalriRia.__Core.__Utilidades.__Etiquetado
 
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVClasificacion joins to nothing: the half carcasses' nets, the
+    ' The handlers of FMatVClasificacion: the half carcasses' nets, the
     ' incidences of the animal in view, the toolbar (set aside, undo, find by number, weight),
     ' intervention, record editing and the carcass label.
     Partial Public Class FMatVClasificacion

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVClasificacion calls and lacks: saving the grading of the line in
+    ' What FMatVClasificacion calls: saving the grading of the line in
     ' view (classification, age, colour, article, weight and price) and moving to the next one.
     Partial Public Class FMatVClasificacion
 

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVPartida calls and lacks: the batch z_Id read into the form, its
+    ' What FMatVPartida calls: the batch z_Id read into the form, its
     ' header saved, and the broker found by his farm code.
     Partial Public Class FMatVPartida
 

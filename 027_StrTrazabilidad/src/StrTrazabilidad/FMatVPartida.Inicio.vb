@@ -3,7 +3,7 @@ Namespace StrTrazabilidad
     Partial Public Class FMatVPartida
 
         ''' <summary>
-        ''' The lot card's start and buttons, which the first commit joins to nothing: a lot given in
+        ''' The lot card's start and buttons: a lot given in
         ''' z_Id is read in, a new one starts on today's date; Grabar makes the header of a new lot
         ''' (numbered in its series) and saves the card, and the card stays open for its animals;
         ''' Nuevo adds an animal line to the saved lot; Cancelar closes, OK once a lot is saved.

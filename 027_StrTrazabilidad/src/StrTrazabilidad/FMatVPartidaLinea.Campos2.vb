@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVPartidaLinea joins to nothing on the animal's article and country
+    ' The handlers of FMatVPartidaLinea on the animal's article and country
     ' of birth: the article chooser (F12 in its box clicks it), the names beside the codes, and the
     ' age classes offered for the country, as the Load fills them; the reading box's confirmation.
     Partial Public Class FMatVPartidaLinea

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVPartidaLinea calls and lacks: the names beside the codes it
+    ' What FMatVPartidaLinea calls: the names beside the codes it
     ' shows (countries, sex, breed, farms) and the saving of the animal's line.
     Partial Public Class FMatVPartidaLinea
 

@@ -2,7 +2,7 @@ Imports StrExtensiones
 
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVPartidaLinea joins to nothing: the choosers of its fields, the
+    ' The handlers of FMatVPartidaLinea: the choosers of its fields, the
     ' names and age shown as they change, the animal's incidences, intervention and release.
     Partial Public Class FMatVPartidaLinea
 

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' The lots list's buttons and menu items that the first commit joins to nothing: the list
+    ' The lots list's buttons and menu items: the list
     ' copied, the lots' counters, the MVP reports over the list's filter, the MatV listings, the
     ' lot in focus or the chosen lots printed in their format, the romaneo of the lot in focus,
     ' and the filter's pickers and calendars.

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVPartidas joins to nothing: the lot in focus (reactivate, expected
+    ' The handlers of FMatVPartidas: the lot in focus (reactivate, expected
     ' settlement, its purchase invoice, its farmer's slaughter data), the settlements of the chosen
     ' lots or of the whole list, and a field of the choice.
     Partial Public Class FMatVPartidas

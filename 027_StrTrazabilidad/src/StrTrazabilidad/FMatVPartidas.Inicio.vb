@@ -3,7 +3,7 @@ Namespace StrTrazabilidad
     Partial Public Class FMatVPartidas
 
         ''' <summary>
-        ''' The lots list's start and toolbar, which the first commit joins to nothing: the lots in
+        ''' The lots list's start and toolbar: the lots in
         ''' the date and third-party filters with their animals, a new lot through the lot card, the
         ''' lot in focus opened in it.
         ''' </summary>

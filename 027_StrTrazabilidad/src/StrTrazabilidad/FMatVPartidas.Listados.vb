@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVPartidas joins to nothing on its list: the listing chosen in
+    ' The handlers of FMatVPartidas on its list: the listing chosen in
     ' CoLista (the saved listings of type MatV, as the other lists use theirs, over the lots in the
     ' filter kept in _UltimoFiltro) and the preview of the lot in focus.
     Partial Public Class FMatVPartidas

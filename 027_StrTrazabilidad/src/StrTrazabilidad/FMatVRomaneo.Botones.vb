@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' The romaneo's buttons and menu items that the first commit joins to nothing: the list copied
+    ' The romaneo's buttons and menu items: the list copied
     ' and closed, the RM reports over the filter, the RomV listings, the carcass in focus edited,
     ' printed, weighed again or traced, the last grading undone, the third seal of the chosen
     ' carcasses, the carcasses taken out of the slaughter, and the filter's pickers and calendars.

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVRomaneo joins to nothing: marking the chosen carcasses fit or
+    ' The handlers of FMatVRomaneo: marking the chosen carcasses fit or
     ' unfit (APTA / NO APTA, the analysis result), a field of the choice, and editing records;
     ' deleting carcasses and checking their weights.
     Partial Public Class FMatVRomaneo

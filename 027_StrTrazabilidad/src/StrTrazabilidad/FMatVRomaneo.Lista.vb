@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatVRomaneo calls and lacks: the condition of its filter boxes on the
+    ' What FMatVRomaneo calls: the condition of its filter boxes on the
     ' slaughtered animals (lines L of the batches C), the list, the rows chosen, and the
     ' traceability of the animal in focus.
     Partial Public Class FMatVRomaneo

@@ -2,7 +2,7 @@ Namespace StrTrazabilidad
     Partial Public Class FMatanzaPorcino
 
         ''' <summary>
-        ''' The start of the day's slaughter list, which the first commit joins to nothing: the day as
+        ''' The start of the day's slaughter list: the day as
         ''' the slaughter dates, the order that opened it (z_CodPedidoVenta), the grid manager and the
         ''' saved listings of the pig romaneo, then the list. The slaughter type stays to be chosen
         ''' when types are defined; with none the company's slaughter table is listed.

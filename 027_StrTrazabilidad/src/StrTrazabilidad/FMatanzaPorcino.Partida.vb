@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FMatanzaPorcino calls and lacks: the third party and batch in view,
+    ' What FMatanzaPorcino calls: the third party and batch in view,
     ' whether it is settled, the check before buying it, the carcass price and the discounts.
     Partial Public Class FMatanzaPorcino
 

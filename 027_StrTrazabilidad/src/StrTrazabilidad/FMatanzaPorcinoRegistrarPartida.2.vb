@@ -64,7 +64,7 @@ Partial Public Class FMatanzaPorcinoRegistrarPartida
         _Sesion.Matanza.Tipos.WinPantallaSeleccionar(TTipoMat, "{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
     End Sub
 
-    ' The planning line in the format of TST_FormatoImpresion (the first commit's Planificacion.Imprimir).
+    ' The planning line in the format of TST_FormatoImpresion, printed by Planificacion.Imprimir.
     Private Sub ImprimirMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirMenuItem.Click, VistaPreviaMenuItem.Click
         Try
             ClMatanzaPorcino.Planificacion.Imprimir(TTercero.Text.Trim, CDate(TFecha.Text).Date, SL.__DB.__A_Integer(TLinea.Text), TST_FormatoImpresion.Text, sender Is VistaPreviaMenuItem, _PSetting)
@@ -73,7 +73,7 @@ Partial Public Class FMatanzaPorcinoRegistrarPartida
         End Try
     End Sub
 
-    ' A detail of the saved line (TB_MATANZA_PLANIFL) in the first commit's FMatanzaPorcinoPlanifDetalle.
+    ' A detail of the saved line (TB_MATANZA_PLANIFL) in FMatanzaPorcinoPlanifDetalle.
     Private Sub TSB_DetalleNuevo_Click(sender As Object, e As EventArgs) Handles TSB_DetalleNuevo.Click
         If z_Proveedor = "" Then MsgBox("Grabe antes la partida") : Return
         Dim F As New FMatanzaPorcinoPlanifDetalle With {.z_Proveedor = z_Proveedor, .z_Fecha = z_Fecha, .z_Linea = z_Linea, .z_Detalle = 0}

@@ -2,7 +2,7 @@ Imports CalriRia.__Core.__Utilidades.__Etiquetado
 
 Namespace StrTrazabilidad
 
-    ' What the first commit's FOpPesaje and its callers use and it lacks: the start by operation,
+    ' What FOpPesaje and its callers use: the start by operation,
     ' the reception start, the origin data kept by its FDatosOrigen, the state, the label type and
     ' the summary, detail and touch lists of the weighings made at this workstation.
     Partial Friend Class FOpPesaje

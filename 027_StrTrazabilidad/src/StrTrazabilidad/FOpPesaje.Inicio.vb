@@ -3,7 +3,7 @@ Namespace StrTrazabilidad
     Partial Friend Class FOpPesaje
 
         ''' <summary>
-        ''' The start of the weighing screen, which the first commit calls for and lacks: this
+        ''' The start of the weighing screen: this
         '''  workstation's scale in the visor (a piece record for pieces, a box for finished
         ''' product, else the scale's own kind), its label printer, the lane classifier, the origin and destination, and the states to choose.
         ''' </summary>

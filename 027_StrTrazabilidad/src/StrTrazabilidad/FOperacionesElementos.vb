@@ -1,6 +1,5 @@
 Namespace StrTrazabilidad
-    ' Operations on elements by scanning, written in their plainest form where the first commit
-    ' lacked the window.
+    ' Operations on elements by scanning, each in its own plain window.
 
     ''' <summary>
     ''' Finished product from an EAN13: the article found by its EAN (Doc.EanDatosArticulo), the

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' FTarifas' tool buttons that the first commit names and nothing joined: the lists, a new or
+    ' FTarifas' tool buttons: the lists, a new or
     ' edited price list (FTarifa), a new price of the list in view (FTarifasNuevaLinea), close.
     Partial Class FTarifas
 

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FTarifas calls and lacks: the list of price lists, the prices of the
+    ' What FTarifas calls: the list of price lists, the prices of the
     ' one chosen (in the column order of _ColTarifa.._ColObs), the condition that finds a price row,
     ' and the price lists chosen.
     Partial Public Class FTarifas

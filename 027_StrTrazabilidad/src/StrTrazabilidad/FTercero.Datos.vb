@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FTercero lacks: reading the third party _CodTercero into its fields
+    ' What FTercero does: reading the third party _CodTercero into its fields
     ' (each field's Tag "T.<column>" names its column of the third parties' table) and saving the
     ' fields changed when accepted; a new one (_EsNuevo) is created with its code first.
     Partial Friend Class FTercero

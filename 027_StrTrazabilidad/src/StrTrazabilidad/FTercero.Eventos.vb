@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' FTercero's handlers that the first commit names and nothing joined.
+    ' FTercero's handlers.
     Partial Class FTercero
 
         Private Sub TSigla2_KeyDown(sender As Object, e As KeyEventArgs) Handles TSigla2.KeyDown
@@ -155,7 +155,7 @@ Namespace StrTrazabilidad
             StrT.Datos.Terceros.MostrarDatosMatanza(_CodTercero)
         End Sub
 
-        ' The first commit's NIF / CIF check (FNif), on the tax number typed; its corrected code when accepted.
+        ' The NIF / CIF check (FNif), on the tax number typed; its corrected code when accepted.
         Private Sub BComprobarCif_Click(sender As Object, e As EventArgs) Handles BComprobarCif.Click
             Dim F As New FNif
             F.z_Codigo = TNif.Text

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FTercerosCentro lacks: reading the centre (_TipoTercero, _CodTercero,
+    ' What FTercerosCentro does: reading the centre (_TipoTercero, _CodTercero,
     ' _CodCentro) into its fields (each field's Tag "C.<column>" names its column of the centres'
     ' table), saving the fields changed when accepted (a new one, with no _CodCentro, is created
     ' first with the type and centre typed), and the buttons that pick a field's code.
@@ -139,7 +139,7 @@ Namespace StrTrazabilidad
             StrT.Datos.Observaciones.Seleccionar(TObsFraV2, "")
         End Sub
 
-        ' The contacts tab: the centre's contacts (Lista), and the first commit's new, edit and delete of a contact; Copiar copies the list.
+        ' The contacts tab: the centre's contacts (Lista), and the new, edit and delete of a contact; Copiar copies the list.
         Private Sub BContactosLista_Click(sender As Object, e As EventArgs) Handles BCentroLista.Click
             SW.Form.Control.LV.RellenaLV(LVContactos, ConsultaDT(_Sesion.Db, "SELECT CODIGO,NOMBRE FROM " & TablaContactos & " WHERE TERCERO=@p0 AND CENTRO=@p1 AND TIPO_TER=@p2 ORDER BY CODIGO", _CodTercero & "", _CodCentro & "", _TipoTercero & ""))
         End Sub

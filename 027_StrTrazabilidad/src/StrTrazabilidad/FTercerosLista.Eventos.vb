@@ -1,7 +1,7 @@
 Namespace StrTrazabilidad
 
-    ' The handlers of FTercerosLista's filter buttons, boxes, grids and menus that the first commit
-    ' names and nothing joined: each opens what its name says for the third party in focus.
+    ' The handlers of FTercerosLista's filter buttons, boxes, grids and menus: each opens
+    ' what its name says for the third party in focus.
     Partial Class FTercerosLista
 
         Private Sub BAgente_0_Click(sender As Object, e As EventArgs) Handles BAgente_0.Click

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FTercerosLista calls and lacks: its tabs, the row in focus, the filter
+    ' What FTercerosLista calls: its tabs, the row in focus, the filter
     ' of its boxes, the lists of its three tabs and the editing of the row in focus.
     Partial Friend Class FTercerosLista
 

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad
 
-    ' What the first commit's FrmOperaciones uses and lacks: the buttons' hover highlight, the Tab
+    ' What FrmOperaciones uses: the buttons' hover highlight, the Tab
     ' that moves the focus on, and which cattle slaughter screens are shown.
     Partial Public Class FrmOperaciones
 

@@ -1,7 +1,7 @@
 Namespace StrTrazabilidad
     ''' <summary>
-    ''' Queries of the windows written for this program where the first commit lacked them: their
-    ''' values go as parameters @p0, @p1, ... in the order given.
+    ''' Queries of the windows built on FListaDatos and FDialogoCampos: their values go as
+    ''' parameters @p0, @p1, ... in the order given.
     ''' </summary>
     Friend Module ModConsultas
         Private Function Comando(db As SL.__DB, sql As String, valores() As Object) As Common.DbCommand

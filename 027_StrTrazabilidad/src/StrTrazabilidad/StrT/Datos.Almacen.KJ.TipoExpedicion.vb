@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad.StrT
 
-    ' What the first commit's FExpeSalaEti passes to KJ.Host.IniciarExpedicion and lacks: the kind
+    ' What FExpeSalaEti passes to KJ.Host.IniciarExpedicion: the kind
     ' of dispatch order, sent to the warehouse host as the order's priority (1 the normal one).
     Partial Public Class Datos
         Partial Public Class Almacen

@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad.StrT
 
-    ' What the first commit's Doc reads and lacks: the states of a purchase order, as its
+    ' What Doc reads: the states of a purchase order, as its
     ' ESTADO column holds them (P provisional, C conformed, F invoiced).
     Partial Public Class Datos
 

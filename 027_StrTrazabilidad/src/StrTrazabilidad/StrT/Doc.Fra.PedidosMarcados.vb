@@ -1,6 +1,6 @@
 Namespace StrTrazabilidad.StrT
 
-    ' What the first commit's Doc.Fra sets and lacks: the flag that the marked orders are to be
+    ' What Doc.Fra sets: the flag that the marked orders are to be
     ' loaded into the invoice being saved.
     Partial Public Class Doc
         Partial Friend Class Fra
