@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' The menu items of the purchase and sales lists (FAlbCLista, FAlbVLista, opened from FMain's
-''' menus) and of the weighing screen that nothing joined before: a purchase order made on FMain's
+''' menus) and of the weighing screen: a purchase order made on FMain's
 ''' Compras › Nuevo pedido, then cloned, marked invoiced and unmarked, a field changed over the
 ''' selection and its order printed to the CUPS-PDF printer; the sales list's transfer note and
 ''' customer list; the weighing screen's origin data.

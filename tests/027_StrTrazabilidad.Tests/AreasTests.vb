@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Jobs across areas (issue 33): a shipped box's lot followed back to its reception in
+''' Jobs across areas: a shipped box's lot followed back to its reception in
 ''' FTrazabilidad, the reception label, the print after Expedición directa's close, and the pig
 ''' line's planning and weighing; on workstation 001's TCP scale and label printer (stand-ins of
 ''' stubs/), parameters set through FMain › Parametrización as the program sets them.

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Faults seen on GUI runs of 027 (issue 33) and mended: the purchase order's lines grid.
+''' The purchase order's lines grid as the new order's window shows it.
 ''' </summary>
 Public Class ArreglosTests
 

@@ -1,8 +1,8 @@
 Imports System.Globalization
 
 ''' <summary>
-''' The purchase list's (FAlbCLista, from FMain's Compras menu) Informes summaries joined in this
-''' pass: the purchases on the list's filter by article, by article in its sales unit, and by
+''' The purchase list's (FAlbCLista, from FMain's Compras menu) Informes summaries:
+''' the purchases on the list's filter by article, by article in its sales unit, and by
 ''' article and supplier (FGridLista).
 ''' </summary>
 Public Class BotonesCompras3Tests

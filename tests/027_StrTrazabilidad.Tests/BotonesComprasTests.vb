@@ -2,7 +2,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
 ''' The buttons of the purchase document (FAlbCEditar, as INICIAR:ALBC:EDITAR opens it) and the
-''' purchase list (FAlbCLista, from FMain's Compras menu) joined in this pass: the header's
+''' purchase list (FAlbCLista, from FMain's Compras menu): the header's
 ''' pickers, the toolbar's incidence, refresh and cancel, and the list's elements of a document.
 ''' </summary>
 Public Class BotonesComprasTests

@@ -1,8 +1,8 @@
 Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
-''' Issue 32 on the offer (FDoc), the invoice (FFra), the invoice list (FFrasLista) and the deposit
-''' documents' list (FDepoDoc): the items and events that nothing joined, clicked as FMain opens
+''' The offer (FDoc), the invoice (FFra), the invoice list (FFrasLista) and the deposit
+''' documents' list (FDepoDoc): their items and events, clicked as FMain opens
 ''' those screens.
 ''' </summary>
 Public Class BotonesFacturas2Tests

@@ -1,7 +1,7 @@
 ''' <summary>
-''' Issue 32 on the invoice list (FFrasLista) and the invoice (FFra): the joined items that no test
-''' clicked, on a sales invoice made from a closed delivery note; and a new sales invoice saved in
-''' the document window (FDoc) that FMain's Nueva factura opens.
+''' The invoice list (FFrasLista) and the invoice (FFra): their items clicked on a sales invoice
+''' made from a closed delivery note; and a new sales invoice saved in the document window
+''' (FDoc) that FMain's Nueva factura opens.
 ''' </summary>
 Public Class BotonesFacturas3Tests
 

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
 Imports Xunit
 
-' Issue 32 (helper h39c): the lots list's Selección › Exportar; the romaneo's Selección ›
+' The lots list's Selección › Exportar; the romaneo's Selección ›
 ' Exportar, Comprobar pesos and Borrar (Actual and Selección); the animal's card's age in days.
 Public Class BotonesMatanza5Tests
 

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Buttons and menu items joined in this pass on the weighing screen (FOpPesaje), the reception
+''' Buttons and menu items of the weighing screen (FOpPesaje), the reception
 ''' wizard (FRecepcionar) and the workstation pickers of time control and the element list (the
 ''' workstation master read from the system database).
 ''' </summary>

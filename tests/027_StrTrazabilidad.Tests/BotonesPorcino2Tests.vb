@@ -1,7 +1,7 @@
 Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
-''' The pig slaughter screens' items that nothing joined before: the list's check items (Cambiar
+''' The pig slaughter screens' items: the list's check items (Cambiar
 ''' incidencia › CheckN), the planning's links button, and the planning line's Líneas tab, lot
 ''' "..." and closing.
 ''' </summary>

@@ -3,7 +3,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
 ''' The buttons and menu items of the pig slaughter screens, the weighing screen and two screens of
-''' 028 that nothing joined before: the day's slaughter list (ClMatanzaPorcino.MostrarLista), the
+''' 028: the day's slaughter list (ClMatanzaPorcino.MostrarLista), the
 ''' planning line (FMatanzaPorcinoRegistrarPartida from the planning's Nuevo), the batch list, the
 ''' weighing screen as INICIAR:TRANSFORMACION:PIEZAS opens it, and a contract's lines.
 ''' </summary>

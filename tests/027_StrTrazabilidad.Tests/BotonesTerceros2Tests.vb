@@ -2,7 +2,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
 ''' The buttons of the third party's card (FTercero) and its centre's card (FTercerosCentro), the
-''' third parties' list (FTercerosLista) and the purchase list (FAlbCLista) joined in this pass:
+''' third parties' list (FTercerosLista) and the purchase list (FAlbCLista):
 ''' the zone, Nielsen zone, sector and market pickers, the accounts' Info, the a3ERP
 ''' risk, the centre's second cost centre, the classification of the third party types and the
 ''' purchase list's lines tab.

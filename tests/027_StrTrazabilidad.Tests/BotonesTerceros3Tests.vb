@@ -1,7 +1,7 @@
 Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
-''' The third-party list's items that no other test clicks: the filter's "..." and combo, Rehacer
+''' The third-party list's items: the filter's "..." and combo, Rehacer
 ''' lista and the centres of the party in focus, the masters, Buscar, e-mail, www, the NIF check,
 ''' and the Ventas and Compras menus opened for the party in focus.
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
 Imports Xunit
 
-' Area J, issue 32 (second pass): the grading screen's age class, halves, intervention, counters
+' Cattle slaughter: the grading screen's age class, halves, intervention, counters
 ' and "Solicitar nº de la canal"; the animal's card's age class and farmer; the lot card's Borrar;
 ' the lots list's Desconformar; the romaneo's price table.
 Public Class BotonesVacuno2Tests

@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
 Imports Xunit
 
-' Area J (cattle slaughter): the settlement items of the lots list and the romaneo's change and
-' record-editing items, which no other test clicks.
+' Cattle slaughter: the settlement items of the lots list and the romaneo's change and
+' record-editing items.
 Public Class BotonesVacuno3Tests
 
     ' A closed lot (state D, bought and on commission) of a farmer of type H3L whose purchase and

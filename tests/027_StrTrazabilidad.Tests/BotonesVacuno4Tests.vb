@@ -1,9 +1,9 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Area J, issue 32 (fourth pass): the grading screen's toolbar and incidences, the animal's card's
+' Cattle slaughter: the grading screen's toolbar and incidences, the animal's card's
 ' decommissions, record editor, pickers and incidence editing, and the romaneo's first activation
-' and closing, which no other test clicks.
+' and closing.
 Public Class BotonesVacuno4Tests
 
     ' A lot of farmer H44x in slaughter (E) dated today with two males slaughtered today, in order;

@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
 Imports Xunit
 
-' Area J (cattle slaughter): the buttons, "..." pickers and menu items of the lots list, the lot's
-' card, the romaneo and the pigs' first-grade prices that the first commit joined to nothing,
+' Cattle slaughter: the buttons, "..." pickers and menu items of the lots list, the lot's
+' card, the romaneo and the pigs' first-grade prices,
 ' clicked on the screens opened as their callers open them.
 Public Class BotonesVacunoTests
 

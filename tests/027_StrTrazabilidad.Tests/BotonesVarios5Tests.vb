@@ -1,7 +1,7 @@
 Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
-''' Issue 32 on the deposit documents' list (FDepoDoc) and the purchase document (FAlbCEditar):
+''' The deposit documents' list (FDepoDoc) and the purchase document (FAlbCEditar):
 ''' Editar registros and Configurar impresora, clicked as the user does.
 ''' </summary>
 Public Class BotonesVarios5Tests

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Issue 32 on the price lists (FTarifas), the sales list (FAlbVLista) and the purchase list
-''' (FAlbCLista): the events, imports, reports, prints and signature no earlier test carried through.
+''' The price lists (FTarifas), the sales list (FAlbVLista) and the purchase list
+''' (FAlbCLista): their events, imports, reports, prints and signature, carried through to their effect.
 ''' </summary>
 Public Class BotonesVarios6Tests
 

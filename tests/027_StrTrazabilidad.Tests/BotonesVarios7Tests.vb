@@ -1,7 +1,6 @@
 ''' <summary>
-''' Issue 32: items checked before only as far as a screen opening, now carried through to their
-''' effect: the invoice list's e-mail, EDI and export, the third-party list's e-mail form, and the
-''' operations hub's slaughter option checks.
+''' Items carried through to their effect: the invoice list's e-mail, EDI and export, the
+''' third-party list's e-mail form, and the operations hub's slaughter option checks.
 ''' </summary>
 Public Class BotonesVarios7Tests
 

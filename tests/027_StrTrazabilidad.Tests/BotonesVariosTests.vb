@@ -1,5 +1,5 @@
 ''' <summary>
-''' Buttons and menu items joined in this pass on the price lists (FTarifas, FTarifa), the articles
+''' Buttons and menu items of the price lists (FTarifas, FTarifa), the articles
 ''' (FArticulosEditar, FArticulosLista, FArtRangosPeso), time control (FControlTiempos, FTareas),
 ''' messages, cards and quality sheets, each clicked on the screen its program path opens.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' The buttons and menu items of the sales screens that nothing joined before: the sales list's
+''' The buttons and menu items of the sales screens: the sales list's
 ''' filter pickers and calendars (FAlbVLista, from FMain's Ventas menu), its Rehacer/Copiar lista,
 ''' Editar, Preparar, print button and Cerrar pantalla; the pickers and calendars of the grouping
 ''' into invoices, the items to prepare and the tray order; the vehicle of 028's note editor and

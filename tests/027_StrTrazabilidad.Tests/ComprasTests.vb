@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Purchases (area F): goods received with INICIAR:RECEPCION and weighed on workstation 001's TCP
+''' Purchases: goods received with INICIAR:RECEPCION and weighed on workstation 001's TCP
 ''' scale and label printer (the stand-ins of stubs/, on the ports the data gives), then the
 ''' purchase document in FAlbCEditar as INICIAR:ALBC:EDITAR opens it, saved and reopened.
 ''' </summary>

@@ -1,8 +1,8 @@
 Imports System.IO
 
 ''' <summary>
-''' The handlers of the purchase and sales lists (FAlbCLista, FAlbVLista, opened from FMain's menus)
-''' joined in the last pass: the sales list's EDI dispatch advice DESADV (Edicom files, or the flat
+''' The handlers of the purchase and sales lists (FAlbCLista, FAlbVLista, opened from FMain's menus):
+''' the sales list's EDI dispatch advice DESADV (Edicom files, or the flat
 ''' file asked for), its references deleted, the fiscal year's tables and the move of orders to
 ''' another company; the purchase list's company label and status line.
 ''' </summary>

@@ -1,10 +1,9 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Area J, issue 32: what the cattle classification screen (FMatVClasificacion) does with the
-' events its designer names and the first commit joined to nothing: the net after the chilling
-' shrink, the internal grade and price of the classification prices, the lump sum, the animal's
-' age, the lot's counters, the moves between animals and fields.
+' What the cattle classification screen (FMatVClasificacion) does with the events its designer
+' names: the net after the chilling shrink, the internal grade and price of the classification
+' prices, the lump sum, the animal's age, the lot's counters, the moves between animals and fields.
 Public Class EnlacesClasificacionTests
 
     ' A lot of farmer G32 in slaughter (E), its animals of article V32 (type VAC32) slaughtered

@@ -1,7 +1,7 @@
 ''' <summary>
-''' Issue 32 on the offers' document (FDoc) and the article card (FArticulosEditar): FDoc's Opciones
+''' The offers' document (FDoc) and the article card (FArticulosEditar): FDoc's Opciones
 ''' › "Actualizar datos de terceros y artículos" and "Permitir clientes y proveedores inactivos",
-''' and the card's sales VAT type, now saved when changed.
+''' and the card's sales VAT type, saved when changed.
 ''' </summary>
 Public Class EnlacesDocTests
 

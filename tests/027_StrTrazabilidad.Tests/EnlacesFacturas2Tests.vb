@@ -1,7 +1,7 @@
 Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
-''' Issue 32 on the invoice list (FFrasLista) and the invoice (FFra) of a sales invoice the program
+''' The invoice list (FFrasLista) and the invoice (FFra) of a sales invoice the program
 ''' makes from a closed delivery note: the list's Listado combo and Informes entries (D_Listados),
 ''' its Mantenimiento menu and links panel; the invoice's F5 line editing and header button.
 ''' </summary>

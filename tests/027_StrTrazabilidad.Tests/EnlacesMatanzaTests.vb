@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
 Imports Xunit
 
-' Area J (cattle slaughter), FrmOperaciones and the pallet's gross weight: the handlers issue 32's
-' last pass left unjoined, through the screens' callers (the Matanza_Vacuno module stays off).
+' Cattle slaughter, FrmOperaciones and the pallet's gross weight: their handlers, through the
+' screens' callers (the Matanza_Vacuno module stays off).
 Public Class EnlacesMatanzaTests
 
     ' A lot of farmer cod (farm code ES + cod) with one animal slaughtered and weighed (article PMAT).

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The third parties' list items joined by issue 32's third pass (TercerosMenusTests holds the
-''' first): Tipos básicos, Estadística, PVPs del cliente, the customer's units, the Tercero
+''' The third parties' list items (TercerosMenusTests holds its other items): Tipos básicos,
+''' Estadística, PVPs del cliente, the customer's units, the Tercero
 ''' actual menu's block item and Exportar a otra empresa, each clicked as a user does.
 ''' </summary>
 Public Class EnlacesTercerosTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Invoicing (027 area I): closed delivery notes of a customer grouped into one sales invoice from
+''' Invoicing: closed delivery notes of a customer grouped into one sales invoice from
 ''' FMain's Ventas › Agrupar albaranes (FAlbVAgruparEnFra), the invoice in the list (FFrasLista) and
 ''' on its own screen (FFra), printed; a purchase invoice; and the rules those jobs rest on.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 32 on FMain: the menu items whose job no other test clicked, clicked as the user does.
+''' FMain's menu items, clicked as the user does, each carried through to its job.
 ''' </summary>
 Public Class MenuPrincipal2Tests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Session, company and administration (area A) and tasks, messages and utilities (area S) as
+''' Session, company and administration, and tasks, messages and utilities, as
 ''' FMain's own menu items run them: change of user, connection and company, users, parameters,
 ''' tasks, internal messages, the task scheduler and the check-digit calculators; then the start
 ''' options that IniciarPrograma ignores and the purchase list an INICIAR: option opens.

@@ -1,6 +1,5 @@
 ''' <summary>
-''' Issue 32 on the operations hub (FrmOperaciones): the buttons and option checks whose job no
-''' other test clicked, clicked as the user does.
+''' The operations hub (FrmOperaciones): its buttons and option checks, clicked as the user does.
 ''' </summary>
 Public Class Operaciones2Tests
 

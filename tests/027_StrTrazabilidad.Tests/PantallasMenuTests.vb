@@ -1,7 +1,7 @@
 Imports Xunit
 ''' <summary>
-''' The screens written where the first commit lacked them (issue 31), each opened as the running
-''' program opens it: by FMain's menu item, or by the item or button of the screen FMain opened.
+''' Masters, lists and dialogs, each opened as the running program opens it: by FMain's menu item,
+''' or by the item or button of the screen FMain opened.
 ''' </summary>
 Public Class PantallasMenuTests
 
@@ -390,7 +390,7 @@ Public Class PantallasMenuTests
             Assert.True(filas = 1, String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("D3100001", b.Valor("SELECT ParteDestino FROM ELEM_RECEPCION WHERE ID='931000001'"))
             Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No existe el ID 999"))
-            ' The part's window read its header without fault (TB_PARTES lacked COD_GANADERO and the order codes).
+            ' The part's window read its header without fault (TB_PARTES holds COD_GANADERO and the order codes it reads).
             Assert.True(Not b.Dialogos.Vistos.Any(Function(v) v.Contains("Exception")), String.Join(vbLf, b.Dialogos.Vistos))
         End Using
     End Sub

@@ -1,6 +1,6 @@
 Imports Xunit
 ''' <summary>
-''' Screens written where the first commit lacked them (issue 31), opened as their callers open them:
+''' Screens opened as their callers open them:
 ''' the contact dialog of a third party (StrT.Datos.Terceros.Contactos, FTercerosLista's contacts tab).
 ''' </summary>
 Public Class PantallasTests

@@ -1,8 +1,8 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Area J (cattle slaughter): the buttons and menu items of the classification, the animal's card
-' and the romaneo that the first commit joined to nothing.
+' Cattle slaughter: the buttons and menu items of the classification, the animal's card and
+' the romaneo.
 Public Class VacunoMenusTests
 
     ' A lot of farmer G35 in the given state (E: in slaughter) with its animals slaughtered today, in order.

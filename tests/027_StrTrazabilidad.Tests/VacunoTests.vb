@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 
-' Area J (cattle slaughter): a lot starts its slaughter from the lots list, one carcass is
+' Cattle slaughter: a lot starts its slaughter from the lots list, one carcass is
 ' classified and weighed on workstation 001's TCP scale and shows in the romaneo; the breeds'
 ' master, the lot's purchase marks and settlement, an animal's viscera decommissioned and the
 ' farmers' information screen.
