@@ -1,6 +1,6 @@
 // Stand-in for Microsoft SQL Server (not to be had here): an ADO.NET provider (factory, connection,
 // command, transaction, adapter, command builder) that hands on to SQLite through Mono.Data.Sqlite and
-// rewrites the T-SQL the suite sends (TSql.cs). Readers are the inner provider's.
+// rewrites the T-SQL the suite sends (TSql.cs). Readers are the inner provider's (keys in their schema only under KeyInfo).
 //
 // Registration in a program's .config (Mono ignores an override of System.Data.SqlClient):
 //   <system.data><DbProviderFactories>
@@ -343,8 +343,56 @@ namespace SqlServerStandIn
         {
             Setup(out var ddl);
             if (ddl) _conn.SchemaChanged();
-            return _inner.ExecuteReader(behavior);
+            var r = _inner.ExecuteReader(behavior);
+            return (behavior & CommandBehavior.KeyInfo) != 0 ? (DbDataReader)r : new StandInDataReader(r);
         }
+    }
+
+    /// <summary>The inner reader, whose schema names no key column: SQL Server's reports keys only under CommandBehavior.KeyInfo
+    /// (else DataTable.Load would make the table's key a primary key and merge the rows of a join).</summary>
+    public sealed class StandInDataReader : DbDataReader
+    {
+        readonly DbDataReader _r;
+        internal StandInDataReader(DbDataReader r) { _r = r; }
+        public override DataTable GetSchemaTable()
+        {
+            var t = _r.GetSchemaTable();
+            if (t != null) foreach (DataRow row in t.Rows) { row["IsKey"] = false; row["IsUnique"] = false; }
+            return t;
+        }
+        public override void Close() => _r.Close();
+        protected override void Dispose(bool disposing) { if (disposing) _r.Dispose(); base.Dispose(disposing); }
+        public override int Depth => _r.Depth;
+        public override int FieldCount => _r.FieldCount;
+        public override bool HasRows => _r.HasRows;
+        public override bool IsClosed => _r.IsClosed;
+        public override int RecordsAffected => _r.RecordsAffected;
+        public override object this[int i] => _r[i];
+        public override object this[string name] => _r[name];
+        public override bool Read() => _r.Read();
+        public override bool NextResult() => _r.NextResult();
+        public override bool GetBoolean(int i) => _r.GetBoolean(i);
+        public override byte GetByte(int i) => _r.GetByte(i);
+        public override long GetBytes(int i, long o, byte[] b, int bo, int n) => _r.GetBytes(i, o, b, bo, n);
+        public override char GetChar(int i) => _r.GetChar(i);
+        public override long GetChars(int i, long o, char[] b, int bo, int n) => _r.GetChars(i, o, b, bo, n);
+        public override string GetDataTypeName(int i) => _r.GetDataTypeName(i);
+        public override DateTime GetDateTime(int i) => _r.GetDateTime(i);
+        public override decimal GetDecimal(int i) => _r.GetDecimal(i);
+        public override double GetDouble(int i) => _r.GetDouble(i);
+        public override System.Collections.IEnumerator GetEnumerator() => new DbEnumerator(this);
+        public override Type GetFieldType(int i) => _r.GetFieldType(i);
+        public override float GetFloat(int i) => _r.GetFloat(i);
+        public override Guid GetGuid(int i) => _r.GetGuid(i);
+        public override short GetInt16(int i) => _r.GetInt16(i);
+        public override int GetInt32(int i) => _r.GetInt32(i);
+        public override long GetInt64(int i) => _r.GetInt64(i);
+        public override string GetName(int i) => _r.GetName(i);
+        public override int GetOrdinal(string name) => _r.GetOrdinal(name);
+        public override string GetString(int i) => _r.GetString(i);
+        public override object GetValue(int i) => _r.GetValue(i);
+        public override int GetValues(object[] values) => _r.GetValues(values);
+        public override bool IsDBNull(int i) => _r.IsDBNull(i);
     }
 
     public sealed class StandInDataAdapter : DbDataAdapter

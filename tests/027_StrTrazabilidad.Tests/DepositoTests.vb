@@ -55,6 +55,22 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    ' Depósito › Movimientos por artículos: each line of an entry is a row of its own.
+    <Fact>
+    Public Sub Movimientos_DeUnaEntrada_MuestranCadaLinea()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod = Entrada(b, m, "C4")
+            Dim filas = -1
+            b.Dialogos.Acciones("FDepoMovim") = Sub(f)
+                                                   filas = DirectCast(DirectCast(Base027.Ctl(f, "Grid"), DataGridView).DataSource, DataTable).Select("COD_DEPO='" & cod & "'").Length
+                                                   f.Close()
+                                               End Sub
+            Base027.Llamar(m, "MovimientosPorArtículosToolStripMenuItem_Click", m, EventArgs.Empty)
+            Assert.Equal(2, filas)
+        End Using
+    End Sub
+
     ' The masters the jobs name, as Mantenimiento leaves them: two articles, customer type CLI and
     ' customers C1-C4 with their centre 1.
     Private Shared Sub Maestros(b As Base027)
