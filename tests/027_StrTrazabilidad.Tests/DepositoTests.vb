@@ -90,8 +90,13 @@ Public Class DepositoTests
             Maestros(b)
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Dim cod = Entrada(b, m, "C2")
-            ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1.
+            b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='U1'")
+            b.Sql("INSERT INTO UBICACION (Cod_Ubicacion,Nombre,CH_DEPOSITO) VALUES ('U1','Cámara depósito',1)")
+            b.Sql("DELETE FROM TB_DEPO_PROCESOS WHERE Proceso='Expedición'")
+            b.Sql("INSERT INTO TB_DEPO_PROCESOS (Proceso,Nombre) VALUES ('Expedición','Expedición')")
+            ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1, a deposit location it offers.
             b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
+                                                         Assert.Contains("Cámara depósito", DirectCast(Base027.Ctl(f, "CoUbicacion"), DevExpress.XtraEditors.ComboBoxEdit).Properties.Items.Cast(Of Object).Select(Function(i) i.ToString))
                                                          DirectCast(Base027.Ctl(f, "LCodTipoTercero"), Control).Text = "CLI"
                                                          DirectCast(Base027.Ctl(f, "LCodTercero"), Control).Text = "C2"
                                                          Base027.Clic(Base027.Ctl(f, "BAceptar"))

@@ -69,6 +69,22 @@ Public Class ExpedicionTests
         End Using
     End Sub
 
+    ' Detalle › Rehacer lista of the saved order: the element shipped on its line.
+    <Fact>
+    Public Sub Detalle_DelPedido_ListaSusElementosExpedidos()
+        Using b As New Base027
+            Dim f = Pedido(b, {"AX1", "2", "10"})
+            Dim cod = f._CodigoPedido
+            Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='EXD1'")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, Destino, COD_PEDIDO_VENTA, LIN_PEDIDO) VALUES ('EXD1', 'AX1', 10, 0, 'Expedicion', '" & cod & "', 1)")
+            Base027.Clic(Base027.Ctl(f, "TSB_Detalle1RehacerLista"))
+            Dim v = DirectCast(DirectCast(Base027.Ctl(f, "GridDetalle"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.True(v.RowCount = 1 AndAlso v.GetDataRow(0)("Id").ToString = "EXD1", String.Join(" / ", b.Dialogos.Vistos))
+            f.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub NuevoPedido_ArticuloDesconocidoEnLaRejilla_NoSeGraba()
         Using b As New Base027

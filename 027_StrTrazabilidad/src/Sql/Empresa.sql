@@ -731,6 +731,7 @@ CREATE TABLE ELEM_RECEPCION (
     ProcesoDes varchar(20),
     TipoTrDes varchar(20),
     USUARIO_REV varchar(20),
+    LineaProduccion varchar(50),
     PRIMARY KEY (ID)
 );
 
@@ -5763,6 +5764,9 @@ CREATE TABLE UBICACION (
     Observacion text,
     CH_Por_Posiciones bit,
     CONF_RS232 varchar(50),
+    CH_DEPOSITO bit,
+    CH_RECEPCION bit,
+    CH_PRODUCTO bit,
     PRIMARY KEY (Cod_Ubicacion)
 );
 
