@@ -211,6 +211,42 @@ Public Class VentasTests
         End Using
     End Sub
 
+    ' Almacén › Mapa of location CAM5: positions P1 and P2 drawn, P1 filled as it holds stock, and
+    ' the pointer over P1 tells what it holds.
+    <Fact>
+    Public Sub Almacen_Mapa_DibujaLasPosicionesYSuStock()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_POSICIONES WHERE UBICACION='CAM5'")
+            b.Sql("INSERT INTO TB_POSICIONES (UBICACION,POSICION,X1,Y1,X2,Y2) VALUES ('CAM5','P1',0,0,100,60)")
+            b.Sql("INSERT INTO TB_POSICIONES (UBICACION,POSICION,X1,Y1,X2,Y2) VALUES ('CAM5','P2',110,0,210,60)")
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='M5'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('M5','Jamón')")
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='MAP5'")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID,COD_ARTICULO,NUM_BULTOS,NETOORIGEN,Destino,COD_UBICACION) VALUES ('MAP5','M5',2,20,'Almacen','CAM5P1')")
+            Dim info As String = "", pixel As Color
+            b.Dialogos.Acciones("XF_Lienzo") = Sub(l)
+                                                   Base027.Llamar(l, "XF_Lienzo_Activated", l, EventArgs.Empty)
+                                                   ' The picture the user sees and points at, inside the canvas.
+                                                   Dim caja = DirectCast(Base027.Ctl(l, "PictLienzo"), Control).Controls(0)
+                                                   GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(caja, {New MouseEventArgs(MouseButtons.None, 0, 90, 50, 0)})
+                                                   info = DirectCast(Base027.Ctl(l, "LInfo"), Control).Text
+                                                   Using bmp As New Bitmap(caja.Width, caja.Height)
+                                                       caja.DrawToBitmap(bmp, New Rectangle(0, 0, caja.Width, caja.Height))
+                                                       pixel = bmp.GetPixel(90, 50)
+                                                   End Using
+                                                   l.Close()
+                                               End Sub
+            b.Dialogos.Acciones("FAlmacen") = Sub(f)
+                                                  Responder(b, "CAM5")
+                                                  Base027.Clic(Base027.Ctl(f, "MapaMenuItem"))
+                                                  f.Close()
+                                              End Sub
+            StrTrazabilidad.StrT.Datos.Almacen.PantallaLista(Nothing, "")
+            Assert.True(info.StartsWith("P1: 2x M5 Jamón"), info & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(Color.Salmon.ToArgb, pixel.ToArgb)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Trazabilidad_DeFMain_AbreLaListaDeElementosSinError()
         Using b As New Base027

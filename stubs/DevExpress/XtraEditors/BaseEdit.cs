@@ -36,6 +36,7 @@ namespace DevExpress.XtraEditors
                 Inner.DoubleClick += (s, e) => OnDoubleClick(e);
                 Inner.MouseDown += (s, e) => OnMouseDown(e);
                 Inner.MouseUp += (s, e) => OnMouseUp(e);
+                Inner.MouseMove += (s, e) => OnMouseMove(e);
                 Inner.MouseEnter += (s, e) => OnMouseEnter(e);
                 Inner.MouseLeave += (s, e) => OnMouseLeave(e);
                 Inner.PreviewKeyDown += (s, e) => OnPreviewKeyDown(e);
@@ -669,6 +670,9 @@ namespace DevExpress.XtraEditors
         protected override RepositoryItem CreateRepositoryItem() => new RepositoryItemPictureEdit();
         public new RepositoryItemPictureEdit Properties => (RepositoryItemPictureEdit)base.Properties;
         protected override Control CreateInner() => new PictureBox();
+        // What the Paint handlers draw goes over the picture, and is drawn again when the editor is invalidated.
+        public PictureEdit() { Box.Paint += (s, e) => OnPaint(e); }
+        protected override void OnInvalidated(InvalidateEventArgs e) { base.OnInvalidated(e); Box.Invalidate(); }
         public Image Image { get => Box.Image; set => EditValue = value; }
         public event EventHandler ImageChanged;
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); ImageChanged?.Invoke(this, EventArgs.Empty); }
