@@ -247,6 +247,24 @@ Public Class VentasTests
         End Using
     End Sub
 
+    ' Almacén › Almacén por saldos, inside FMain: it opens with the stock of the articles kept by balances.
+    <Fact>
+    Public Sub AlmacenPorSaldos_AbreConElStock()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='S5'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE,StockPorSaldos) VALUES ('S5','Chorizo',1)")
+            b.Sql("DELETE FROM AL_Movim WHERE CodArticulo='S5'")
+            b.Sql("INSERT INTO AL_Movim (Almacen,Fecha,ID,TipoMov,Documento,CodArticulo,Signo,Unidades,kg,SaldoUnidades,SaldoKg,SaldoImporte) VALUES ('AL5',GETDATE(),1,'IN','5','S5','+',4,20,4,20,60)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "AlmacenPorSaldosMenuItem"))
+            Dim w = Base027.Abierto("XF_AlmacenSaldos")
+            Dim v = DirectCast(DirectCast(Base027.Ctl(w, "GridControlStock"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim fila = Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)).FirstOrDefault(Function(r) r(1).ToString = "S5")
+            Assert.True(fila IsNot Nothing AndAlso CDbl(fila("SaldoKg")) = 20, String.Join(" / ", b.Dialogos.Vistos))
+            w.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Trazabilidad_DeFMain_AbreLaListaDeElementosSinError()
         Using b As New Base027

@@ -27,6 +27,20 @@ namespace DevExpress.XtraEditors
         public FormIconOptions IconOptions { get; } = new FormIconOptions();
         public DefaultBoolean AllowFormGlass { get; set; }
         public FormBorderEffect FormBorderEffect { get; set; }
+        // Mono activates a maximized MDI child while creating its handle, before Load: Activated
+        // waits for Load, as Windows Forms raises them.
+        bool cargado, activadoPendiente;
+        protected override void OnLoad(EventArgs e)
+        {
+            base.OnLoad(e);
+            cargado = true;
+            if (activadoPendiente) { activadoPendiente = false; OnActivated(EventArgs.Empty); }
+        }
+        protected override void OnActivated(EventArgs e)
+        {
+            if (!cargado) { activadoPendiente = true; return; }
+            base.OnActivated(e);
+        }
     }
     public enum FormBorderEffect { Default, None, Shadow, Glow }
 
