@@ -71,6 +71,53 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    ' An entry for C5 weighed in the weighing screen that FMain's Entrada a depósito opens (F9 on
+    ' workstation 001's scale): its element is marked as in the deposit, so it is no own stock.
+    <Fact>
+    Public Sub Entrada_PesadaEnPantalla_NoEsStockPropio()
+        Using b As New Base027
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 12.5")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='A5'")
+                b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE,TIPO_PRECIO,CH_DEPOSITO) VALUES ('A5','Lomo',0,1)")
+                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='U5'")
+                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion,Nombre,CH_DEPOSITO) VALUES ('U5','Depósito 5',1)")
+                b.Sql("DELETE FROM P_TiposRegistros WHERE TipoRegistro='PZ'")
+                b.Sql("INSERT INTO P_TiposRegistros (TipoRegistro, Nombre) VALUES ('PZ', 'Pieza')")
+                b.Dialogos.Acciones("FEdicion") = Sub(f) Cabecera(f, New Dictionary(Of String, String) From {
+                                                      {"COD_DEPO", "DE-C5"}, {"TIPO_DOC", "E"}, {"SERIE", "DE"}, {"TIPO_TERCERO", "CLI"}, {"COD_TERCERO", "C5"}, {"COD_CENTRO", "1"}})
+                ' The scale's record type is asked while the weighing screen starts: Pieza.
+                Dim tipoElegido As Boolean
+                b.Dialogos.Acciones("Form") = Sub(w)
+                                                  tipoElegido = True
+                                                  Base027.Clic(CerradorDialogos.Todos(w).OfType(Of Button).First(Function(x) x.Text.StartsWith("PZ")))
+                                              End Sub
+                Dim pesar As Action(Of Form) = Nothing
+                pesar = Sub(p)
+                            If Not tipoElegido Then
+                                b.Dialogos.Acciones("FOpPesaje") = pesar
+                                Return
+                            End If
+                            DirectCast(Base027.Ctl(p, "CoDetalleDestino"), ComboBox).SelectedValue = "U5"
+                            ' The article typed, taken when typing pauses.
+                            DirectCast(Base027.Ctl(p, "TCodArticulo"), Control).Text = "A5"
+                            Base027.Llamar(p, "TimerArticulo_Tick", p, EventArgs.Empty)
+                            DirectCast(Base027.Ctl(p, "CoEstado"), ComboBox).SelectedIndex = 0
+                            Base027.Clic(Base027.Ctl(Base027.Ctl(p, "Visor1"), "BPeso"))
+                            Base027.Clic(Base027.Ctl(p, "BGrabar"))
+                            p.Close()
+                        End Sub
+                b.Dialogos.Acciones("FOpPesaje") = pesar
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                Base027.Llamar(m, "EntradaADepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
+                Dim elem = b.Valor("SELECT E.Destino || '|' || E.PESO_BRUTO FROM ELEM_RECEPCION E JOIN TB_DEPO_ELEM D ON D.ID=E.ID WHERE D.COD_DEPO_E='DE-C5'")
+                Assert.True(elem = "Deposito|12.5", elem & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                Base027.Parar(bascula)
+            End Try
+        End Using
+    End Sub
+
     ' The masters the jobs name, as Mantenimiento leaves them: two articles, customer type CLI and
     ' customers C1-C4 with their centre 1.
     Private Shared Sub Maestros(b As Base027)

@@ -726,6 +726,8 @@ Namespace StrTrazabilidad
                                 , ,
                                 NuevoId)
                                 If Not codigo = "" Then
+                                    ' Marked as in the deposit, as the element's own entry does, so the stock lists leave it out.
+                                    Sesion.Db.EjecutarSqlParametros("UPDATE " & TablaPiezas & " SET Destino='Deposito' WHERE ID={0}", {NuevoId})
                                     SW.Util.DarMensaje("Ok " & codigo)
                                 End If
 
