@@ -55,6 +55,69 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    ' Depósito › Movimientos por artículos: each line of an entry is a row of its own.
+    <Fact>
+    Public Sub Movimientos_DeUnaEntrada_MuestranCadaLinea()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod = Entrada(b, m, "C4")
+            Dim filas = -1
+            b.Dialogos.Acciones("FDepoMovim") = Sub(f)
+                                                   filas = DirectCast(DirectCast(Base027.Ctl(f, "Grid"), DataGridView).DataSource, DataTable).Select("COD_DEPO='" & cod & "'").Length
+                                                   f.Close()
+                                               End Sub
+            Base027.Llamar(m, "MovimientosPorArtículosToolStripMenuItem_Click", m, EventArgs.Empty)
+            Assert.Equal(2, filas)
+        End Using
+    End Sub
+
+    ' An entry for C5 weighed in the weighing screen that FMain's Entrada a depósito opens (F9 on
+    ' workstation 001's scale): its element is marked as in the deposit, so it is no own stock.
+    <Fact>
+    Public Sub Entrada_PesadaEnPantalla_NoEsStockPropio()
+        Using b As New Base027
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 12.5")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='A5'")
+                b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE,TIPO_PRECIO,CH_DEPOSITO) VALUES ('A5','Lomo',0,1)")
+                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='U5'")
+                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion,Nombre,CH_DEPOSITO) VALUES ('U5','Depósito 5',1)")
+                b.Sql("DELETE FROM P_TiposRegistros WHERE TipoRegistro='PZ'")
+                b.Sql("INSERT INTO P_TiposRegistros (TipoRegistro, Nombre) VALUES ('PZ', 'Pieza')")
+                b.Dialogos.Acciones("FEdicion") = Sub(f) Cabecera(f, New Dictionary(Of String, String) From {
+                                                      {"COD_DEPO", "DE-C5"}, {"TIPO_DOC", "E"}, {"SERIE", "DE"}, {"TIPO_TERCERO", "CLI"}, {"COD_TERCERO", "C5"}, {"COD_CENTRO", "1"}})
+                ' The scale's record type is asked while the weighing screen starts: Pieza.
+                Dim tipoElegido As Boolean
+                b.Dialogos.Acciones("Form") = Sub(w)
+                                                  tipoElegido = True
+                                                  Base027.Clic(CerradorDialogos.Todos(w).OfType(Of Button).First(Function(x) x.Text.StartsWith("PZ")))
+                                              End Sub
+                Dim pesar As Action(Of Form) = Nothing
+                pesar = Sub(p)
+                            If Not tipoElegido Then
+                                b.Dialogos.Acciones("FOpPesaje") = pesar
+                                Return
+                            End If
+                            DirectCast(Base027.Ctl(p, "CoDetalleDestino"), ComboBox).SelectedValue = "U5"
+                            ' The article typed, taken when typing pauses.
+                            DirectCast(Base027.Ctl(p, "TCodArticulo"), Control).Text = "A5"
+                            Base027.Llamar(p, "TimerArticulo_Tick", p, EventArgs.Empty)
+                            DirectCast(Base027.Ctl(p, "CoEstado"), ComboBox).SelectedIndex = 0
+                            Base027.Clic(Base027.Ctl(Base027.Ctl(p, "Visor1"), "BPeso"))
+                            Base027.Clic(Base027.Ctl(p, "BGrabar"))
+                            p.Close()
+                        End Sub
+                b.Dialogos.Acciones("FOpPesaje") = pesar
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                Base027.Llamar(m, "EntradaADepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
+                Dim elem = b.Valor("SELECT E.Destino || '|' || E.PESO_BRUTO FROM ELEM_RECEPCION E JOIN TB_DEPO_ELEM D ON D.ID=E.ID WHERE D.COD_DEPO_E='DE-C5'")
+                Assert.True(elem = "Deposito|12.5", elem & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                Base027.Parar(bascula)
+            End Try
+        End Using
+    End Sub
+
     ' The masters the jobs name, as Mantenimiento leaves them: two articles, customer type CLI and
     ' customers C1-C4 with their centre 1.
     Private Shared Sub Maestros(b As Base027)
@@ -74,8 +137,13 @@ Public Class DepositoTests
             Maestros(b)
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Dim cod = Entrada(b, m, "C2")
-            ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1.
+            b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='U1'")
+            b.Sql("INSERT INTO UBICACION (Cod_Ubicacion,Nombre,CH_DEPOSITO) VALUES ('U1','Cámara depósito',1)")
+            b.Sql("DELETE FROM TB_DEPO_PROCESOS WHERE Proceso='Expedición'")
+            b.Sql("INSERT INTO TB_DEPO_PROCESOS (Proceso,Nombre) VALUES ('Expedición','Expedición')")
+            ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1, a deposit location it offers.
             b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
+                                                         Assert.Contains("Cámara depósito", DirectCast(Base027.Ctl(f, "CoUbicacion"), DevExpress.XtraEditors.ComboBoxEdit).Properties.Items.Cast(Of Object).Select(Function(i) i.ToString))
                                                          DirectCast(Base027.Ctl(f, "LCodTipoTercero"), Control).Text = "CLI"
                                                          DirectCast(Base027.Ctl(f, "LCodTercero"), Control).Text = "C2"
                                                          Base027.Clic(Base027.Ctl(f, "BAceptar"))
