@@ -1,5 +1,4 @@
 Imports DorraLor
-Imports System.Windows.Forms
 
 ''' <summary>
 ''' Choosing records of a master from other screens: the selection list (one or several records),

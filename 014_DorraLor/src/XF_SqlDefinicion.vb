@@ -1,5 +1,3 @@
-Imports StrExtensiones
-
 ''' <summary>
 ''' Edits a chapter (UT_SqlCapitulos) or a sentence (UT_SqlSentencias) of the tree in
 ''' XF_SqlQuery, through the record editor FEdicion. The statement text itself is edited in

@@ -1,6 +1,4 @@
 ' Part of the Libnodave_WinAC stand-in: the window that polls a PLC's variables.
-Imports System.Drawing
-Imports System.Windows.Forms
 
 Namespace Libnodave_WinAC
     ''' <summary>Polls the readable variables every Milisegundos, shows their values and raises Variable_Leida for each.</summary>

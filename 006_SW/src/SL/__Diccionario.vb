@@ -1,5 +1,3 @@
-Imports System.Xml.Linq
-
 Namespace SL
 ''' <summary>
 ''' The data dictionary: for each table its columns with type, length, description, default,

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 Namespace StrConfig
 ''' <summary>
 ''' The settings window of a __Config: every key of its .ini file in a grid, editable;

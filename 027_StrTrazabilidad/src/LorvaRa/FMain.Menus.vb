@@ -1,5 +1,3 @@
-Imports StrTrazabilidad.StrT
-
 Namespace LorvaRa
 
     ' The handlers of FMain's menu items: each opens

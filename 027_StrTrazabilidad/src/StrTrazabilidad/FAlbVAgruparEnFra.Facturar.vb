@@ -1,6 +1,3 @@
-Imports SW.Util
-Imports StrTrazabilidad.StrT
-
 Namespace StrTrazabilidad
 
     ' The handlers of FAlbVAgruparEnFra: invoicing the

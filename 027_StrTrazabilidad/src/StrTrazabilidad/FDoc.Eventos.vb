@@ -1,6 +1,5 @@
 Imports SW
 Imports SL
-Imports StrTrazabilidad.StrT
 
 Namespace StrTrazabilidad
 Partial Public Class FDoc

@@ -1,5 +1,3 @@
-Imports SW.Util
-
 Namespace StrTrazabilidad
 
     ' The handlers of FFra: the header saved before the

@@ -1,5 +1,3 @@
-Imports SW.Util
-
 Namespace StrTrazabilidad
 
     ' The buttons and menu items of FFra: the

@@ -1,6 +1,3 @@
-Imports SW.Util
-Imports StrTrazabilidad.StrT
-
 Namespace StrTrazabilidad
 
     ' The handlers of FFrasLista: the list of the sales or

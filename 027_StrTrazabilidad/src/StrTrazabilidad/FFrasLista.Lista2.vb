@@ -1,5 +1,3 @@
-Imports StrTrazabilidad.StrT
-
 Namespace StrTrazabilidad
 
     ' FFrasLista's Mantenimiento menu (the articles and third parties lists) and the listings of

@@ -1,5 +1,3 @@
-Imports StrExtensiones
-
 Namespace StrTrazabilidad
 
     ' More handlers of FMatVClasificacion: the net after

@@ -1,4 +1,3 @@
-Imports StrExtensiones
 Imports CalriRia.__Core.__Utilidades.__Etiquetado
 
 Namespace StrTrazabilidad

@@ -1,5 +1,3 @@
-Imports StrExtensiones
-
 Namespace StrTrazabilidad
 
     ' The handlers of FMatVPartidaLinea: the choosers of its fields, the
