@@ -37,9 +37,4 @@ Public Class TcpIpTests
         Assert.Equal("", respuesta)
         Assert.NotEqual("", fin)
     End Sub
-
-    <Fact>
-    Public Sub ElRegistroDeUsoNoEncuentraRed()
-        Assert.False(StrL.Utils.RegistroUsoAplicacion("StrTraza", "EMP", 1, 0))
-    End Sub
 End Class

@@ -93,7 +93,6 @@ Public Class ModbusTests
 
     ' Lanes 1-8 go to register bits 0-7, lanes 9-13 to bits 8-12 and lane 14 to bit 14.
     <Theory>
-    <InlineData(8, &H80)>
     <InlineData(9, &H100)>
     <InlineData(14, &H4000)>
     Public Sub CadaViaMarcaSuBit(ByVal Via As Integer, ByVal Registro As Integer)

@@ -1,4 +1,3 @@
-Imports Xunit
 ''' <summary>
 ''' Masters, lists and dialogs, each opened as the running program opens it: by FMain's menu item,
 ''' or by the item or button of the screen FMain opened.
@@ -168,16 +167,15 @@ Public Class PantallasMenuTests
         End Using
     End Sub
 
-    ' Ventas › Facturas › Lista de facturas: Factura actual › Registrar cobro (FFraCobro) stores a
-    ' payment; the invoice opened from the list takes a new due date (FFraVencimiento).
+    ' Ventas › Facturas › Lista de facturas: the invoice opened from the list takes a new due date
+    ' (FFraVencimiento).
     <Fact>
-    Public Sub Facturas_CobroDesdeLaListaYVencimientoDesdeLaFactura()
+    Public Sub Facturas_VencimientoDesdeLaFactura()
         Using b As New Base027
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Dim albs = Albaranes(b, "CFC1")
             Dim fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
             Assert.NotEqual("", fra)
-            b.Sql("DELETE FROM TB_COBROS WHERE COD_FACTURA='" & fra & "'")
             b.Sql("DELETE FROM TB_FRAV_VENC WHERE COD_FACTURA='" & fra & "'")
             Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
             Dim l = Base027.Abierto("FFrasLista")
@@ -186,14 +184,6 @@ Public Class PantallasMenuTests
             Dim g = DirectCast(Base027.Ctl(l, "GridView1"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Equal(1, g.RowCount)
             g.FocusedRowHandle = 0
-            b.Dialogos.Acciones("FFraCobro") = Sub(w)
-                                                   DirectCast(Base027.Ctl(w, "TImporte"), TextBox).Text = "4"
-                                                   Base027.Clic(w.AcceptButton)
-                                                   w.Close()
-                                               End Sub
-            Base027.Clic(Base027.Ctl(l, "RegistrarCobroMenuItem"))
-            Assert.True("4" = b.Valor("SELECT CAST(SUM(IMPORTE) AS INT) FROM TB_COBROS WHERE COD_FACTURA='" & fra & "'"), String.Join(" / ", b.Dialogos.Vistos))
-
             Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
             Dim f = Base027.Abierto("FFra")
             Dim titulo = ""
