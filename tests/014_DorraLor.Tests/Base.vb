@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' A small table on the SQL Server stand-in, and a closer for the modal windows (message boxes,
 ''' lists) that the jobs open, which answers them as a user would.

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ' The rules and error paths the jobs rest on.
 Public Class ReglasTests
 

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ' One test per job of 014, each started where the program starts it.
 Public Class TrabajosTests
 

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Windows.Forms
 Imports NorsaNia
 
 ' The tests open windows and share the layout folder, so they run one at a time.

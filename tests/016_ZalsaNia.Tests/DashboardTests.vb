@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Windows.Forms
 Imports NorsaNia
 
 ' The jobs: a dashboard opened from 028's Core.Utilidades.Dashboards (as 027's menu

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' A database on the SQL Server stand-in with the ZG_ tables and a table of weighings, and a
 ''' helper that answers the windows the jobs open, as a user would.

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>One test a job, through the extractor as its windows call it.</summary>
 Public Class TrabajosTests
     Implements IDisposable

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' An inventory file opened as a user would (the password typed into the prompt, the structure
 ''' list closed), the rows of a zone, network and SNMP device, and the answers to the windows.

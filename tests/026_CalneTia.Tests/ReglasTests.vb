@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>The rules and error paths the jobs rest on.</summary>
 Public Class ReglasTests
 

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>One test a job: create the inventory, add a zone, network and device, read a device's SNMP value into it, list them, a wrong password.</summary>
 Public Class TrabajosTests
 

@@ -7,16 +7,16 @@ Public Class BotonesAgruparTests
     <Fact>
     Public Sub Agrupar_TipoOpcionesYAlbaranAFacturar()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H42T'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H42T', 'Clientes H42', 'C')")
-            Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, "H42C"}), String())
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W42T'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('W42T', 'Clientes W42', 'C')")
+            Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, "W42C"}), String())
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "VentasFraAgruparAlb"))
             Dim f = Base027.Abierto("FAlbVAgruparEnFra")
-            ElegirCodigo(b, "H42T")
+            ElegirCodigo(b, "W42T")
             Base027.Clic(Base027.Ctl(f, "BTipoTercero"))
             Base027.Pausa()
-            Assert.True("H42T" = Texto(f, "TTipoTercero"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W42T" = Texto(f, "TTipoTercero"), String.Join(" / ", b.Dialogos.Vistos))
             ' Each option shows or enables its box, and hides or disables it again.
             For Each o In {"ChCentroDado|TCentro|Visible", "ChComprobarCampo|TCampo|Visible", "ChFechaEntrega|FrFecha|Enabled", "ChObsImp|FrT|Enabled"}
                 Dim p = o.Split("|"c), ch = DirectCast(Base027.Ctl(f, p(0)), CheckBox)
@@ -27,7 +27,7 @@ Public Class BotonesAgruparTests
             Next
             ' A note moved to the lower list opens on its screen with a double click.
             Ctrl(f, "TTipoTercero").Text = ""
-            Ctrl(f, "TCliente").Text = "H42C"
+            Ctrl(f, "TCliente").Text = "W42C"
             Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
             DirectCast(Base027.Ctl(f, "LDISP"), ListBox).SetSelected(2, True)
             Base027.Clic(Base027.Ctl(f, "BFlecha_0"))

@@ -6,35 +6,35 @@
 ''' </summary>
 Public Class BotonesAlbV3Tests
 
-    ' Two notes of client H37: cod1 with one line, cod2 with two, their amounts in euros against a
+    ' Two notes of client W37: cod1 with one line, cod2 with two, their amounts in euros against a
     ' reference price of 2 per kg; the list opened on the client.
     Private Shared Function Lista(b As Base027, ByRef cod1 As String, ByRef cod2 As String) As Form
         b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='C'")
         b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo) VALUES ('C', 'Clientes', 'CLIENTE')")
-        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H37'")
-        b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='H37'")
-        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H37', 'Cliente precios ref', 'C', 'A')")
-        b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO, COD_CENTRO, COD_TIPO, Nombre) VALUES ('H37', '0', 'C', 'Central')")
-        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('H37A','H37B')")
-        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('H37A', 'Lomo')")
-        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('H37B', 'Panceta')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W37'")
+        b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='W37'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('W37', 'Cliente precios ref', 'C', 'A')")
+        b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO, COD_CENTRO, COD_TIPO, Nombre) VALUES ('W37', '0', 'C', 'Central')")
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('W37A','W37B')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W37A', 'Lomo')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W37B', 'Panceta')")
         If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE TIPO='AV' AND SERIE='AA'") = "0" Then
             b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('AV', 'EMP1', '01', '9999', 'AA', 0)")
         End If
         Dim docs = b.ST.Core.Empresa.Docs
-        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='H37')")
-        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='H37'")
+        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='W37')")
+        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='W37'")
         Dim albv = docs.AlbV
-        cod1 = albv.GrabarCabecera("V", "H37", "0", Today, Today, "C")
-        albv.GrabarLinea(cod1, Today, "H37A", "H37", "0", "C", "", 1, 10.0, 3.0, 1, 10.0)
-        cod2 = albv.GrabarCabecera("V", "H37", "0", Today, Today, "C")
-        albv.GrabarLinea(cod2, Today, "H37A", "H37", "0", "C", "", 2, 50.0, 2.2, 2, 50.0)
-        albv.GrabarLinea(cod2, Today, "H37B", "H37", "0", "C", "", 1, 5.0, 4.0, 1, 5.0)
+        cod1 = albv.GrabarCabecera("V", "W37", "0", Today, Today, "C")
+        albv.GrabarLinea(cod1, Today, "W37A", "W37", "0", "C", "", 1, 10.0, 3.0, 1, 10.0)
+        cod2 = albv.GrabarCabecera("V", "W37", "0", Today, Today, "C")
+        albv.GrabarLinea(cod2, Today, "W37A", "W37", "0", "C", "", 2, 50.0, 2.2, 2, 50.0)
+        albv.GrabarLinea(cod2, Today, "W37B", "W37", "0", "C", "", 1, 5.0, 4.0, 1, 5.0)
         b.Sql("UPDATE " & docs.TablaAlbVLin & " SET PRECIO_REF=2, PRECIO_EUR=PRECIO, BASE_EUR=PRECIO*KG_REAL WHERE COD_PEDIDO IN ('" & cod1 & "','" & cod2 & "')")
         Dim m = b.Mostrar(New LorvaRa.FMain)
         Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
         Dim l = Base027.Abierto("FAlbVLista")
-        DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "H37"
+        DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "W37"
         Base027.Llamar(l, "RellenaLV")
         Return l
     End Function
@@ -65,7 +65,7 @@ Public Class BotonesAlbV3Tests
                 If gv.GetDataRow(i)(0).ToString = cod2 Then gv.FocusedRowHandle = i
             Next
             ' 50 kg at 2.2 against 2 differ by 10; 5 kg at 4 against 2 by 10.
-            Assert.Equal({cod2 & ":H37A:10", cod2 & ":H37B:10"}, Filas(b, l, "ActualMostrarPreciosRefMenuItem", "Diferencia"))
+            Assert.Equal({cod2 & ":W37A:10", cod2 & ":W37B:10"}, Filas(b, l, "ActualMostrarPreciosRefMenuItem", "Diferencia"))
         End Using
     End Sub
 
@@ -79,8 +79,8 @@ Public Class BotonesAlbV3Tests
             Dim docs = b.ST.Core.Empresa.Docs
             b.Sql("UPDATE " & docs.TablaAlbVCab & " SET FECHA_CIERRE=FECHA_PEDIDO WHERE COD_PEDIDO='" & cod2 & "'")
             b.Sql("UPDATE " & docs.TablaAlbVLin & " SET UD_SERV=UD_REAL, KG_SERV=KG_REAL WHERE COD_PEDIDO='" & cod2 & "'")
-            b.Sql("UPDATE " & docs.TablaAlbVLin & " SET KG_SERV=6 WHERE COD_PEDIDO='" & cod2 & "' AND COD_ARTICULO='H37B'")
-            Assert.Equal({cod2 & ":H37B:1"}, Filas(b, l, "DiferenciasEntreMercancíaServidaYAlbaraneadaToolStripMenuItem", "Diferencia KG"))
+            b.Sql("UPDATE " & docs.TablaAlbVLin & " SET KG_SERV=6 WHERE COD_PEDIDO='" & cod2 & "' AND COD_ARTICULO='W37B'")
+            Assert.Equal({cod2 & ":W37B:1"}, Filas(b, l, "DiferenciasEntreMercancíaServidaYAlbaraneadaToolStripMenuItem", "Diferencia KG"))
         End Using
     End Sub
 

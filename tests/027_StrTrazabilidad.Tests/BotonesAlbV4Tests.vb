@@ -5,36 +5,36 @@
 ''' </summary>
 Public Class BotonesAlbV4Tests
 
-    ' A note of customer H41 (agent H41G) with a line of article H41A (family H41F); the list
+    ' A note of customer W41 (agent W41G) with a line of article W41A (family W41F); the list
     ' opened on the customer.
     <Fact>
     Public Sub Ventas_ItemsDelAlbaranEnFocoYDelFiltro()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H41'")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H41', 'Cliente H41', 'C', 'A')")
-            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='H41A'")
-            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('H41A', 'Lomo H41', 'H41F', 1)")
-            b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo='H41F'")
-            b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('H41F', 'Familia H41')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W41'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('W41', 'Cliente W41', 'C', 'A')")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W41A'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('W41A', 'Lomo W41', 'W41F', 1)")
+            b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo='W41F'")
+            b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('W41F', 'Familia W41')")
             If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE TIPO='AV' AND SERIE='AA'") = "0" Then
                 b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('AV', 'EMP1', '01', '9999', 'AA', 0)")
             End If
             Dim docs = b.ST.Core.Empresa.Docs
-            b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='H41')")
-            b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='H41'")
-            Dim cod = docs.AlbV.GrabarCabecera("V", "H41", "0", Today, Today, "C")
-            docs.AlbV.GrabarLinea(cod, Today, "H41A", "H41", "0", "C", "", 1, 10.0, 3.0, 1, 10.0)
-            b.Sql("UPDATE " & docs.TablaAlbVCab & " SET AGENTE='H41G' WHERE COD_PEDIDO='" & cod & "'")
+            b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='W41')")
+            b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='W41'")
+            Dim cod = docs.AlbV.GrabarCabecera("V", "W41", "0", Today, Today, "C")
+            docs.AlbV.GrabarLinea(cod, Today, "W41A", "W41", "0", "C", "", 1, 10.0, 3.0, 1, 10.0)
+            b.Sql("UPDATE " & docs.TablaAlbVCab & " SET AGENTE='W41G' WHERE COD_PEDIDO='" & cod & "'")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
             Dim l = Base027.Abierto("FAlbVLista")
-            Ctrl(l, "TCliente").Text = "H41"
+            Ctrl(l, "TCliente").Text = "W41"
             Base027.Llamar(l, "RellenaLV")
             Vista(l).FocusedRowHandle = 0
             ' Actual › Mostrar ficha del cliente, Mostrar observaciones and Asignar pesadas de depósito.
             Base027.Clic(Base027.Ctl(l, "ActualMostrarClienteMenuItem"))
             Base027.Pausa()
-            Assert.Contains(b.Dialogos.Vistos, Function(x) x.StartsWith("Ficha de tercero H41:"))
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.StartsWith("Ficha de tercero W41:"))
             Base027.Clic(Base027.Ctl(l, "ActualMostrarObservacionesMenuItem"))
             Dim g = Base027.Abierto("FGridLista")
             Assert.Equal("Tabla de observaciones asociada al pedido", g.Text)
@@ -43,17 +43,17 @@ Public Class BotonesAlbV4Tests
             Base027.Pausa()
             Assert.Contains(b.Dialogos.Vistos, Function(x) x.StartsWith("Depósito: pesadas:") AndAlso x.EndsWith("Pedido " & cod))
             ' The article and family "..." fill the filter.
-            Elegir(b, "H41A")
+            Elegir(b, "W41A")
             Base027.Clic(Base027.Ctl(l, "BCodArticulo"))
-            ElegirCodigo(b, "H41F")
+            ElegirCodigo(b, "W41F")
             Base027.Clic(Base027.Ctl(l, "BCodFamilia"))
             Base027.Pausa()
-            Assert.True("H41A|H41F" = Texto(l, "TCodArticulo") & "|" & Texto(l, "TCodFamilia"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W41A|W41F" = Texto(l, "TCodArticulo") & "|" & Texto(l, "TCodFamilia"), String.Join(" / ", b.Dialogos.Vistos))
             ' Informes › Por agentes › Por familias: the filter's kilos by agent and family.
             Base027.Clic(Base027.Ctl(l, "InformeAgentesPorFamiliasMenuItem"))
             g = Base027.Abierto("FGridLista")
             Dim v = DirectCast(Base027.Ctl(g, "_StrGrid"), DorraLor.XtraGridManager).GridV
-            Assert.Equal("H41G|H41F|10", String.Join(" ", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)("Agente").ToString & "|" & v.GetDataRow(i)("Familia").ToString & "|" & CDbl(v.GetDataRow(i)("Kg")))))
+            Assert.Equal("W41G|W41F|10", String.Join(" ", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)("Agente").ToString & "|" & v.GetDataRow(i)("Familia").ToString & "|" & CDbl(v.GetDataRow(i)("Kg")))))
             g.Close()
             ' Ordenado por código de cliente, the data source of the headers and Exportar a archivo de texto open their screens.
             For Each i In {"ImporteIvaOrdCodigoMenuItem", "SelTablaCabeceraMenuItem", "SelTablaLineasMenuItem", "SelTablaResumenMenuItem", "FiltroActualExportarTextoMenuItem"}

@@ -6,29 +6,29 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class BotonesCompras5Tests
 
-    ' Supplier H40P with three open orders H40-1..3; the list opened on it, H40-1 in focus.
+    ' Supplier W40P with three open orders W40-1..3; the list opened on it, W40-1 in focus.
     <Fact>
     Public Sub Lista_ItemsDelPedidoActualYDeLaSeleccion()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H40P'")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('H40P', 'Proveedor H40', 'A')")
-            b.Sql("DELETE FROM Expedientes WHERE Expediente='H40E'")
-            b.Sql("INSERT INTO Expedientes (Expediente, Nombre) VALUES ('H40E', 'Expediente H40')")
-            b.Sql("DELETE FROM TB_COMPRAS_DEP WHERE DEPOSITO='H40D'")
-            b.Sql("INSERT INTO TB_COMPRAS_DEP (DEPOSITO, DESCRIPCION) VALUES ('H40D', 'Deposito H40')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W40P'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('W40P', 'Proveedor W40', 'A')")
+            b.Sql("DELETE FROM Expedientes WHERE Expediente='W40E'")
+            b.Sql("INSERT INTO Expedientes (Expediente, Nombre) VALUES ('W40E', 'Expediente W40')")
+            b.Sql("DELETE FROM TB_COMPRAS_DEP WHERE DEPOSITO='W40D'")
+            b.Sql("INSERT INTO TB_COMPRAS_DEP (DEPOSITO, DESCRIPCION) VALUES ('W40D', 'Deposito W40')")
             Dim cab = StrTrazabilidad.StrT.Doc.AlbC.Tabla("C")
             Dim ej = b.ST.Core.DimeFecha(False).Year, dl = b.ST.Core.Sistema.Empresa.Delegacion
-            b.Sql("DELETE FROM " & cab & " WHERE COD_PEDIDO LIKE 'H40-%'")
-            For Each c In {"H40-1", "H40-2", "H40-3"}
+            b.Sql("DELETE FROM " & cab & " WHERE COD_PEDIDO LIKE 'W40-%'")
+            For Each c In {"W40-1", "W40-2", "W40-3"}
                 b.Sql("INSERT INTO " & cab & " (COD_PEDIDO, SERIE, NUMERO, EMPRESA, DELEGACION, EJERCICIO, COD_TERCERO, FECHA_PEDIDO, FECHA_ENTREGA, TIPO, RegIva) " &
-                      "VALUES ('" & c & "', 'PA', 40, 'EMP1', '" & dl & "', '" & ej & "', 'H40P', '" & ej & "-12-01', '" & ej & "-12-01', 'D', 'CNAC')")
+                      "VALUES ('" & c & "', 'PA', 40, 'EMP1', '" & dl & "', '" & ej & "', 'W40P', '" & ej & "-12-01', '" & ej & "-12-01', 'D', 'CNAC')")
             Next
             Informe(b, "ALBC40", cab, "COD_PEDIDO")
             Parametros(b, {"AlbCFmtAlbaran", "ALBC40"}, {"UsarExpedientes", "1"})
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "ComprasListaDePedidosMenuItem"))
             Dim l = Base027.Abierto("FAlbCLista")
-            Ctrl(l, "TTercero").Text = "H40P"
+            Ctrl(l, "TTercero").Text = "W40P"
             Base027.Llamar(l, "RellenaLV")
             Dim v = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
             Dim foco = Sub(cod As String)
@@ -36,7 +36,7 @@ Public Class BotonesCompras5Tests
                            v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = cod)
                            v.SelectRow(v.FocusedRowHandle)
                        End Sub
-            foco("H40-1")
+            foco("W40-1")
             ' Nuevo pedido opens the purchase document; Mostrar ficha del proveedor the supplier's card.
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FAlbCEditar") = Sub(w)
@@ -47,7 +47,7 @@ Public Class BotonesCompras5Tests
             Base027.Clic(Base027.Ctl(l, "MostrarFichaProveedorMenuItem"))
             Base027.Pausa()
             Assert.True(vistos.SequenceEqual({"FAlbCEditar"}), String.Join(" / ", b.Dialogos.Vistos))
-            Assert.Contains(b.Dialogos.Vistos, Function(x) x.StartsWith("Ficha de tercero H40P"))
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.StartsWith("Ficha de tercero W40P"))
             ' Imprimir › Albarán de proveedor prints in its format.
             Dim antes = Base027.Trabajos()
             Base027.Clic(Base027.Ctl(l, "ImprimirAlbaranMenuItem"))
@@ -55,36 +55,36 @@ Public Class BotonesCompras5Tests
             Assert.Equal(antes + 1, Base027.Trabajos())
             ' Asignar depósito origen and Asociar a expediente write the value picked on the selection.
             b.Dialogos.Respuesta = DialogResult.Yes
-            ElegirEnDatos(b, "H40D")
+            ElegirEnDatos(b, "W40D")
             Base027.Clic(Base027.Ctl(l, "AsignarDepçositoOrigenToolStripMenuItem"))
-            foco("H40-1")
-            ElegirCodigo(b, "H40E")
+            foco("W40-1")
+            ElegirCodigo(b, "W40E")
             Base027.Clic(Base027.Ctl(l, "MeSelAsociarExpediente"))
             Base027.Pausa()
-            Assert.True("H40D|H40E" = b.Valor("SELECT DEP_ORIGEN || '|' || EXPEDIENTE FROM " & cab & " WHERE COD_PEDIDO='H40-1'"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W40D|W40E" = b.Valor("SELECT DEP_ORIGEN || '|' || EXPEDIENTE FROM " & cab & " WHERE COD_PEDIDO='W40-1'"), String.Join(" / ", b.Dialogos.Vistos))
             ' The D.ori. and T.internos pickers fill their filter boxes.
-            ElegirEnDatos(b, "H40D")
+            ElegirEnDatos(b, "W40D")
             Base027.Clic(Base027.Ctl(l, "BDepOrigen"))
-            Assert.Equal("H40D", Texto(l, "TDepOrigen"))
+            Assert.Equal("W40D", Texto(l, "TDepOrigen"))
             Ctrl(l, "TDepOrigen").Text = ""
             ' Servir pedido closes the order (Cerrar y finalizar).
             b.Dialogos.Acciones("XF_DocCerrar") = Sub(w) Base027.Clic(Base027.Ctl(w, "BCierreTotal"))
             Base027.Clic(Base027.Ctl(l, "TSB_CerrarPedido"))
             Base027.Pausa()
-            Assert.NotEqual("", b.Valor("SELECT IFNULL(FECHA_CIERRE,'') FROM " & cab & " WHERE COD_PEDIDO='H40-1'"))
-            ' Anular asks the reason and voids H40-2; Borrar deletes H40-3.
-            foco("H40-2")
+            Assert.NotEqual("", b.Valor("SELECT IFNULL(FECHA_CIERRE,'') FROM " & cab & " WHERE COD_PEDIDO='W40-1'"))
+            ' Anular asks the reason and voids W40-2; Borrar deletes W40-3.
+            foco("W40-2")
             b.Dialogos.Acciones("Form") = Sub(w) Responder(w, "Roto")
             Base027.Clic(Base027.Ctl(l, "AnularToolStripMenuItem"))
-            Assert.Equal("ADMIN", b.Valor("SELECT ANULADO_POR FROM " & cab & " WHERE COD_PEDIDO='H40-2'"))
-            foco("H40-3")
+            Assert.Equal("ADMIN", b.Valor("SELECT ANULADO_POR FROM " & cab & " WHERE COD_PEDIDO='W40-2'"))
+            foco("W40-3")
             Base027.Clic(Base027.Ctl(l, "BorrarToolStripMenuItem"))
-            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM " & cab & " WHERE COD_PEDIDO='H40-3'"))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM " & cab & " WHERE COD_PEDIDO='W40-3'"))
             ' The expediente named in the filter opens on a double click of its label.
-            Ctrl(l, "TExpedientes").Text = "H40E"
+            Ctrl(l, "TExpedientes").Text = "W40E"
             GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctrl(l, "LExpedientes"), {EventArgs.Empty})
             Base027.Pausa()
-            Assert.Contains(b.Dialogos.Vistos, Function(x) x.StartsWith("Edición de registro: Expedientes  -  Expediente='H40E'"))
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.StartsWith("Edición de registro: Expedientes  -  Expediente='W40E'"))
             Parametros(b, {"AlbCFmtAlbaran", Nothing}, {"UsarExpedientes", Nothing})
         End Using
     End Sub

@@ -7,19 +7,19 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class BotonesComprasTests
 
-    ' Supplier H3P (internal-supplier type PI), internal third party H3I (type CI) and the purchase
-    ' delivery note H33-1 of H3P, without lines.
+    ' Supplier W3P (internal-supplier type PI), internal third party W3I (type CI) and the purchase
+    ' delivery note W33-1 of W3P, without lines.
     Private Shared Function Documento(b As Base027) As String
         b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO IN ('PI','CI')")
         b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('PI', 'Proveedores internos', 'P'), ('CI', 'Internos', 'C')")
-        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO IN ('H3P','H3I')")
-        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H3P', 'Proveedor H33', 'PI', 'A'), ('H3I', 'Sala de despiece', 'CI', 'A')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO IN ('W3P','W3I')")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('W3P', 'Proveedor W33', 'PI', 'A'), ('W3I', 'Sala de despiece', 'CI', 'A')")
         Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
         Dim ej = b.ST.Core.DimeFecha(False).Year, dl = b.ST.Core.Sistema.Empresa.Delegacion
-        b.Sql("DELETE FROM " & tabla & " WHERE COD_PEDIDO LIKE 'H33-%'")
+        b.Sql("DELETE FROM " & tabla & " WHERE COD_PEDIDO LIKE 'W33-%'")
         b.Sql("INSERT INTO " & tabla & " (COD_PEDIDO, SERIE, NUMERO, EMPRESA, DELEGACION, EJERCICIO, COD_TERCERO, TIPO_TERCERO, FECHA_PEDIDO, FECHA_ENTREGA, REF_TERCERO, TIPO) " &
-              "VALUES ('H33-1', 'PA', 1, 'EMP1', '" & dl & "', '" & ej & "', 'H3P', 'PI', '" & ej & "-12-01', '" & ej & "-12-01', 'R1', 'D')")
-        Return "H33-1"
+              "VALUES ('W33-1', 'PA', 1, 'EMP1', '" & dl & "', '" & ej & "', 'W3P', 'PI', '" & ej & "-12-01', '" & ej & "-12-01', 'R1', 'D')")
+        Return "W33-1"
     End Function
 
     ' The editor opened on the document as the program does, with what the test does in it.
@@ -38,8 +38,8 @@ Public Class BotonesComprasTests
     Public Sub Editor_LosSelectoresDeLaCabecera_RellenanSusCasillas()
         Using b As New Base027
             Dim cod = Documento(b)
-            b.Sql("DELETE FROM TB_CONDICIONES WHERE CODIGO LIKE 'H3%'")
-            b.Sql("INSERT INTO TB_CONDICIONES (CODIGO, DESCRIPCION) VALUES ('H31', 'Portes pagados'), ('H32', 'Entrega en muelle')")
+            b.Sql("DELETE FROM TB_CONDICIONES WHERE CODIGO LIKE 'W3%'")
+            b.Sql("INSERT INTO TB_CONDICIONES (CODIGO, DESCRIPCION) VALUES ('W31', 'Portes pagados'), ('W32', 'Entrega en muelle')")
             Dim vistos As New List(Of String)
             Editar(b, cod,
                 Sub(e)
@@ -65,7 +65,7 @@ Public Class BotonesComprasTests
                     ' Departamento: shown for a supplier of type PI; the internal third party picked.
                     vistos.Add(Ctrl(e, "BTerceroInterno").Visible.ToString)
                     b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                            Ctrl(s, "TFiltro").Text = "H3I"
+                                                            Ctrl(s, "TFiltro").Text = "W3I"
                                                             Base027.Llamar(s, "Aceptar")
                                                             s.DialogResult = DialogResult.OK
                                                         End Sub
@@ -80,7 +80,7 @@ Public Class BotonesComprasTests
                     Base027.Clic(Base027.Ctl(e, "BCondiciones"))
                     vistos.Add(Ctrl(e, "TCondiciones").Text)
                 End Sub)
-            Assert.True({"03/12/2026", "05/12/2026", "01", "True", "H3I", "Entrega en muelle"}.SequenceEqual(vistos), String.Join("|", vistos) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"03/12/2026", "05/12/2026", "01", "True", "W3I", "Entrega en muelle"}.SequenceEqual(vistos), String.Join("|", vistos) & " / " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
@@ -88,8 +88,8 @@ Public Class BotonesComprasTests
     Public Sub Editor_Incidencias_Refrescar_YCancelar()
         Using b As New Base027
             Dim cod = Documento(b)
-            b.Sql("DELETE FROM TB_INCIDENCIAS_EVDEBEX WHERE Cod_Incidencia='H3T'")
-            b.Sql("INSERT INTO TB_INCIDENCIAS_EVDEBEX (Cod_Incidencia, Incidencia, CH_ALB_RECEPCION) VALUES ('H3T', 'Temperatura alta', 1)")
+            b.Sql("DELETE FROM TB_INCIDENCIAS_EVDEBEX WHERE Cod_Incidencia='W3T'")
+            b.Sql("INSERT INTO TB_INCIDENCIAS_EVDEBEX (Cod_Incidencia, Incidencia, CH_ALB_RECEPCION) VALUES ('W3T', 'Temperatura alta', 1)")
             b.Sql("DELETE FROM TB_INCIDEN WHERE ID='" & cod & "'")
             Dim vistos As New List(Of String)
             Editar(b, cod,
@@ -97,7 +97,7 @@ Public Class BotonesComprasTests
                     ' Incidencias: one of the reception notes' incidences picked, with its value.
                     b.Dialogos.Acciones("FGrDatos") = Sub(g)
                                                           Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
-                                                          lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "H3T").Selected = True
+                                                          lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "W3T").Selected = True
                                                           Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
                                                       End Sub
                     Dim registrar As Action(Of Form) = Nothing
@@ -120,7 +120,7 @@ Public Class BotonesComprasTests
                     Base027.Clic(Base027.Ctl(e, "TSB_Cancelar"))
                     vistos.Add(e.Visible.ToString)
                 End Sub)
-            Assert.True({"S|H3T|Temperatura alta|9", "R1", "R2", "False"}.SequenceEqual(vistos), String.Join("|", vistos) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"S|W3T|Temperatura alta|9", "R1", "R2", "False"}.SequenceEqual(vistos), String.Join("|", vistos) & " / " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("no tiene líneas"))
             Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM " & StrTrazabilidad.StrT.Doc.AlbC.Tabla() & " WHERE COD_PEDIDO='" & cod & "'"))
         End Using
@@ -134,7 +134,7 @@ Public Class BotonesComprasTests
             Base027.Clic(Base027.Ctl(m, "ComprasListaDePedidosMenuItem"))
             Dim l = Base027.Abierto("FAlbCLista")
             Assert.True(l IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
-            Ctrl(l, "TTercero").Text = "H3P"
+            Ctrl(l, "TTercero").Text = "W3P"
             Base027.Llamar(l, "RellenaLV")
             Dim v = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
             Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = cod)

@@ -13,29 +13,29 @@ Public Class BotonesDocTests
     <Fact>
     Public Sub Oferta_PickersYUltimosPrecios()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3P'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H3P','Proveedores H3','P')")
-            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'H3%'")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('H3A','Carnes H3A','H3P','A'), ('H3B','Granja H3B','H3P','A')")
-            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'H3%'")
-            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H3P','H3A','01','Norte'), ('H3P','H3A','02','Sur')")
-            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO LIKE 'H3-%'")
-            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_PEDIDO LIKE 'H3-%'")
-            For Each p In {"H3-1|H3A|01|4.5", "H3-2|H3A|02|4.7", "H3-3|H3B|01|5.1"}
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W3P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('W3P','Proveedores W3','P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'W3%'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('W3A','Carnes W3A','W3P','A'), ('W3B','Granja W3B','W3P','A')")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'W3%'")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('W3P','W3A','01','Norte'), ('W3P','W3A','02','Sur')")
+            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO LIKE 'W3-%'")
+            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_PEDIDO LIKE 'W3-%'")
+            For Each p In {"W3-1|W3A|01|4.5", "W3-2|W3A|02|4.7", "W3-3|W3B|01|5.1"}
                 Dim c = p.Split("|"c)
-                b.Sql("INSERT INTO TB_ALBC_CAB (COD_PEDIDO,COD_TERCERO,TIPO_TERCERO,COD_CENTRO,FECHA_ENTREGA,DIVISA) VALUES ('" & c(0) & "','" & c(1) & "','H3P','" & c(2) & "','2026-12-01','EUR')")
-                b.Sql("INSERT INTO TB_ALBC_LIN (COD_PEDIDO,NUM_LINEA,COD_ARTICULO,PRECIO_DIV,UD_REAL,KG_REAL) VALUES ('" & c(0) & "',1,'H3L'," & c(3) & ",1,10)")
+                b.Sql("INSERT INTO TB_ALBC_CAB (COD_PEDIDO,COD_TERCERO,TIPO_TERCERO,COD_CENTRO,FECHA_ENTREGA,DIVISA) VALUES ('" & c(0) & "','" & c(1) & "','W3P','" & c(2) & "','2026-12-01','EUR')")
+                b.Sql("INSERT INTO TB_ALBC_LIN (COD_PEDIDO,NUM_LINEA,COD_ARTICULO,PRECIO_DIV,UD_REAL,KG_REAL) VALUES ('" & c(0) & "',1,'W3L'," & c(3) & ",1,10)")
             Next
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Llamar(m, "NuevaOfertaDeProveedorToolStripMenuItem_Click", m, EventArgs.Empty)
             Dim f = Base027.Abierto("FDoc")
             ' Opciones › Actualizar datos: the suppliers kept by an earlier test are read again.
             Base027.Clic(Base027.Ctl(f, "ActualizarDatosMenuItem"))
-            ElegirEnDatos(b, "H3A")
+            ElegirEnDatos(b, "W3A")
             Base027.Clic(Base027.Ctl(f, "BTercero"))
             Base027.Pausa()
-            Assert.True("H3A" = Texto(f, "TTercero"), String.Join(vbLf, b.Dialogos.Vistos))
-            Assert.Equal("Carnes H3A", Texto(f, "LTerceroNombre"))
+            Assert.True("W3A" = Texto(f, "TTercero"), String.Join(vbLf, b.Dialogos.Vistos))
+            Assert.Equal("Carnes W3A", Texto(f, "LTerceroNombre"))
             ElegirEnDatos(b, "02")
             Base027.Clic(Base027.Ctl(f, "BCentro"))
             Base027.Pausa()
@@ -48,7 +48,7 @@ Public Class BotonesDocTests
 
             Dim lineas = DirectCast(Base027.Ctl(Base027.Ctl(f, "StrGrLineas"), "StrGr"), DataGridView)
             Dim nueva = lineas.Rows.Add()
-            lineas.Rows(nueva).Cells(3).Value = "H3L"
+            lineas.Rows(nueva).Cells(3).Value = "W3L"
             lineas.CurrentCell = lineas.Rows(nueva).Cells(3)
             Base027.Clic(Base027.Ctl(f, "BUltimosPrecios"))
             Assert.True(DirectCast(Base027.Ctl(f, "ContextMenuUltimosPrecios"), ContextMenuStrip).Visible)
@@ -74,32 +74,32 @@ Public Class BotonesDocTests
     <Fact>
     Public Sub Oferta_TerceroYCentroTecleados()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H36P'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H36P','Proveedores H36','P')")
-            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'H36%'")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('H36B','Granja H36B','H36P','A'), ('H36A','Carnes H36A','H36P','A')")
-            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'H36%'")
-            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H36P','H36B','01','Este'), ('H36P','H36A','01','Norte'), ('H36V','H36C','01','Oeste')")
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H36V'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H36V','Clientes H36','C')")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('H36C','Cliente H36C','H36V','A')")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W36P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('W36P','Proveedores W36','P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'W36%'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('W36B','Granja W36B','W36P','A'), ('W36A','Carnes W36A','W36P','A')")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'W36%'")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('W36P','W36B','01','Este'), ('W36P','W36A','01','Norte'), ('W36V','W36C','01','Oeste')")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W36V'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('W36V','Clientes W36','C')")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('W36C','Cliente W36C','W36V','A')")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Llamar(m, "NuevaOfertaDeProveedorToolStripMenuItem_Click", m, EventArgs.Empty)
             Dim f = Base027.Abierto("FDoc")
             Base027.Clic(Base027.Ctl(f, "ActualizarDatosMenuItem"))
-            Escribir(f, "TTercero", "H36A") : Salir(Ctrl(f, "TTercero"))
-            Assert.Equal("Carnes H36A", Texto(f, "LTerceroNombre"))
+            Escribir(f, "TTercero", "W36A") : Salir(Ctrl(f, "TTercero"))
+            Assert.Equal("Carnes W36A", Texto(f, "LTerceroNombre"))
             Escribir(f, "TCentro", "01") : Salir(Ctrl(f, "TCentro"))
-            Assert.Equal("Carnes H36A Norte", Texto(f, "LTerceroNombre") & " " & Texto(f, "LCentroNombre"))
+            Assert.Equal("Carnes W36A Norte", Texto(f, "LTerceroNombre") & " " & Texto(f, "LCentroNombre"))
             Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
             Dim id = Texto(f, "LId")
-            Assert.Equal("Carnes H36A Norte", b.Valor("SELECT NombreTercero FROM DocOfeCCab WHERE Id=" & id) & " " & b.Valor("SELECT NombreCentro FROM DocOfeCCab WHERE Id=" & id))
+            Assert.Equal("Carnes W36A Norte", b.Valor("SELECT NombreTercero FROM DocOfeCCab WHERE Id=" & id) & " " & b.Valor("SELECT NombreCentro FROM DocOfeCCab WHERE Id=" & id))
             f.Close()
             ' A customer offer likewise (the customers' centres).
             Base027.Llamar(m, "OfeCNuevaMenuItem_Click", m, EventArgs.Empty)
             f = Base027.Abierto("FDoc")
-            Escribir(f, "TTercero", "H36C") : Escribir(f, "TCentro", "01") : Salir(Ctrl(f, "TCentro"))
-            Assert.Equal("Cliente H36C Oeste", Texto(f, "LTerceroNombre") & " " & Texto(f, "LCentroNombre"))
+            Escribir(f, "TTercero", "W36C") : Escribir(f, "TCentro", "01") : Salir(Ctrl(f, "TCentro"))
+            Assert.Equal("Cliente W36C Oeste", Texto(f, "LTerceroNombre") & " " & Texto(f, "LCentroNombre"))
             f.Close()
         End Using
     End Sub
@@ -108,15 +108,15 @@ Public Class BotonesDocTests
     <Fact>
     Public Sub OfertaCliente_RiesgoMuestraElCreditoDelCliente()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_CREDITOS WHERE COD_TERCERO='H3K'")
-            b.Sql("INSERT INTO TB_CREDITOS (COD_TERCERO,Empresa,IMP_CONCEDIDO,TOTAL_RIESGO,DIAS_PMC,IMPAGADO) VALUES ('H3K','EMP1',0,120,30,0)")
+            b.Sql("DELETE FROM TB_CREDITOS WHERE COD_TERCERO='W3K'")
+            b.Sql("INSERT INTO TB_CREDITOS (COD_TERCERO,Empresa,IMP_CONCEDIDO,TOTAL_RIESGO,DIAS_PMC,IMPAGADO) VALUES ('W3K','EMP1',0,120,30,0)")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Llamar(m, "OfeCNuevaMenuItem_Click", m, EventArgs.Empty)
             Dim f = Base027.Abierto("FDoc")
-            DirectCast(Base027.Ctl(f, "TTercero"), Control).Text = "H3K"
+            DirectCast(Base027.Ctl(f, "TTercero"), Control).Text = "W3K"
             Base027.Clic(Base027.Ctl(f, "TSB_Credito"))
             Base027.Pausa()
-            Dim aviso = b.Dialogos.Vistos.LastOrDefault(Function(v) v.Contains("RIESGO ADMISIBLE DEL CLIENTE:H3K"))
+            Dim aviso = b.Dialogos.Vistos.LastOrDefault(Function(v) v.Contains("RIESGO ADMISIBLE DEL CLIENTE:W3K"))
             Assert.True(aviso IsNot Nothing, String.Join(vbLf, b.Dialogos.Vistos))
             Assert.Contains("RIESGO FACTURAS:" & Format(120, b.ST.Core.FormatoEur), aviso)
             Assert.Contains("DIAS P.M.COBRO: 30", aviso)
@@ -124,7 +124,7 @@ Public Class BotonesDocTests
         End Using
     End Sub
 
-    ' A deposit entry of two weighings for customer H3D (type H3C), as DepositoTests makes it from
+    ' A deposit entry of two weighings for customer W3D (type W3C), as DepositoTests makes it from
     ' FMain's "Entrada a depósito", then FMain's list of deposit documents: its filters picked with
     ' the "..." buttons leave the entry alone; its lines, deleted, are rebuilt from its elements
     ' by "Recalcular líneas según el detalle"; "Mostrar ficha de cliente" opens the customer's card;
@@ -134,19 +134,19 @@ Public Class BotonesDocTests
     <Fact>
     Public Sub Depositos_FiltrosRecalcularYFicha()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3C'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H3C','Clientes H3','C')")
-            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H3D'")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('H3D','Cliente H3D','H3C','A')")
-            b.Sql("DELETE FROM TB_DEPO_TIPO WHERE TIPO_DEPO='H3'")
-            b.Sql("INSERT INTO TB_DEPO_TIPO (CODIGO_DEPOSITO,TIPO_DEPO) VALUES ('H3','H3')")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W3C'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('W3C','Clientes W3','C')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W3D'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,SITUACION) VALUES ('W3D','Cliente W3D','W3C','A')")
+            b.Sql("DELETE FROM TB_DEPO_TIPO WHERE TIPO_DEPO='W3'")
+            b.Sql("INSERT INTO TB_DEPO_TIPO (CODIGO_DEPOSITO,TIPO_DEPO) VALUES ('W3','W3')")
             b.Sql("DELETE FROM TB_DEPO_TIPOS_MOV WHERE TIPO='E'")
             b.Sql("INSERT INTO TB_DEPO_TIPOS_MOV (TIPO,DESCRIPCION) VALUES ('E','Entrada')")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Dim cod As String = ""
             b.Dialogos.Acciones("FEdicion") = Sub(f)
                                                   Dim layout = DirectCast(Base027.Ctl(f, "StrLayout"), NorsaNia.__Layout)
-                                                  For Each v In {"COD_DEPO|DE-H3D", "TIPO_DOC|E", "SERIE|DE", "TIPO_TERCERO|H3C", "COD_TERCERO|H3D", "COD_CENTRO|1"}
+                                                  For Each v In {"COD_DEPO|DE-W3D", "TIPO_DOC|E", "SERIE|DE", "TIPO_TERCERO|W3C", "COD_TERCERO|W3D", "COD_CENTRO|1"}
                                                       layout.DimeControl(v.Split("|"c)(0)).Text = v.Split("|"c)(1)
                                                   Next
                                                   Assert.True(layout.Grabar())
@@ -162,12 +162,12 @@ Public Class BotonesDocTests
             Base027.Llamar(m, "EntradaADepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
             Assert.True(cod <> "", String.Join(vbLf, b.Dialogos.Vistos))
             ' The deposit type and the date (the header window leaves it empty) that the filters look for.
-            b.Sql("UPDATE TB_DEPO_CAB SET TIPO_DEPO='H3', FECHA='" & Format(Today, "yyyy-MM-dd") & " 10:00:00' WHERE COD_DEPO='" & cod & "'")
+            b.Sql("UPDATE TB_DEPO_CAB SET TIPO_DEPO='W3', FECHA='" & Format(Today, "yyyy-MM-dd") & " 10:00:00' WHERE COD_DEPO='" & cod & "'")
             Dim kilos = b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & cod & "'")
 
             Base027.Llamar(m, "ListaDocumentosMenuItem_Click", m, EventArgs.Empty)
             Dim l = Base027.Abierto("FDepoDoc")
-            For Each p In {"BTipoTercero|H3C|TTipoTercero", "BTercero|H3D|TTercero", "BTipoDepo|H3|TTipoDepo", "BTipoMov|E|TTipoMov"}
+            For Each p In {"BTipoTercero|W3C|TTipoTercero", "BTercero|W3D|TTercero", "BTipoDepo|W3|TTipoDepo", "BTipoMov|E|TTipoMov"}
                 Dim c = p.Split("|"c)
                 ElegirEnDatos(b, c(1))
                 Base027.Clic(Base027.Ctl(l, c(0)))
@@ -206,7 +206,7 @@ Public Class BotonesDocTests
             Loop
             Assert.True(antes + 1 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
             ' Filtro actual › Exportar a archivo de texto: the list to the file named in the dialog.
-            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "h33doc_depo.txt")
+            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "documento_deposito.txt")
             IO.File.Delete(archivo)
             b.Dialogos.Acciones("DialogForm") = Sub(d)
                                                     Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
@@ -234,11 +234,11 @@ Public Class BotonesDocTests
                                               End Sub
             Base027.Clic(Base027.Ctl(l, "MostrarFichaDeClienteMenuItem"))
             Base027.Pausa()
-            Assert.True("H3D" = ficha, String.Join(vbLf, b.Dialogos.Vistos))
+            Assert.True("W3D" = ficha, String.Join(vbLf, b.Dialogos.Vistos))
 
             ' Selección › Cambiar › Otro campo, then Cambiar cliente, on the selected document: the
             ' field and the values typed in, the change confirmed.
-            Dim respuestas As New Queue(Of String)({"REF_TERCERO", "R33", "H3E"})
+            Dim respuestas As New Queue(Of String)({"REF_TERCERO", "R33", "W3E"})
             Dim responder As Action(Of Form) = Sub(w)
                                                    CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = respuestas.Dequeue
                                                    If respuestas.Count > 0 Then b.Dialogos.Acciones("XF_Inputbox") = responder
@@ -253,8 +253,8 @@ Public Class BotonesDocTests
             gv.SelectRow(0)
             Base027.Clic(Base027.Ctl(l, "SelCambiarClienteMenuItem"))
             Base027.Pausa()
-            Assert.Equal("H3E", b.Valor("SELECT COD_TERCERO FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
-            ' The list, still filtered on H3D, no longer shows it.
+            Assert.Equal("W3E", b.Valor("SELECT COD_TERCERO FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+            ' The list, still filtered on W3D, no longer shows it.
             Assert.Equal(0, gv.RowCount)
             l.Close()
         End Using
@@ -267,12 +267,12 @@ Public Class BotonesDocTests
     Public Sub FacturaRecalcularYLiquidacionesImprimirListado()
         Using b As New Base027
             Dim m = b.Mostrar(New LorvaRa.FMain)
-            Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, "CH33"}), String())
+            Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, "CW33"}), String())
             Dim fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
             Assert.NotEqual("", fra)
             Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
             Dim l = Base027.Abierto("FFrasLista")
-            DirectCast(Base027.Ctl(l, "TTercero"), TextBox).Text = "CH33"
+            DirectCast(Base027.Ctl(l, "TTercero"), TextBox).Text = "CW33"
             Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
             DirectCast(Base027.Ctl(l, "GridView1"), GridView).FocusedRowHandle = 0
             Base027.Clic(Base027.Ctl(l, "TSB_Editar"))

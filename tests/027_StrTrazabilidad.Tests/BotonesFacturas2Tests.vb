@@ -16,22 +16,22 @@ Public Class BotonesFacturas2Tests
     Public Sub Oferta_UltimoPrecioPrecioCeroCalcularEImprimir()
         Using b As New Base027
             Informe(b, "OFEC", "DocOfeCCab", "CodTercero")
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H34P'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('H34P','Proveedores H34','P')")
-            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H34A'")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,COD_TIPO_P,SITUACION) VALUES ('H34A','Carnes H34A','H34P','H34P','A')")
-            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO='H34-1'")
-            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_PEDIDO='H34-1'")
-            b.Sql("INSERT INTO TB_ALBC_CAB (COD_PEDIDO,COD_TERCERO,TIPO_TERCERO,COD_CENTRO,FECHA_ENTREGA,DIVISA) VALUES ('H34-1','H34A','H34P','01','2026-12-01','EUR')")
-            b.Sql("INSERT INTO TB_ALBC_LIN (COD_PEDIDO,NUM_LINEA,COD_ARTICULO,PRECIO_DIV,UD_REAL,KG_REAL) VALUES ('H34-1',1,'H34L',3.2,1,10)")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W34P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('W34P','Proveedores W34','P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W34A'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO,COD_TIPO_P,SITUACION) VALUES ('W34A','Carnes W34A','W34P','W34P','A')")
+            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO='W34-1'")
+            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_PEDIDO='W34-1'")
+            b.Sql("INSERT INTO TB_ALBC_CAB (COD_PEDIDO,COD_TERCERO,TIPO_TERCERO,COD_CENTRO,FECHA_ENTREGA,DIVISA) VALUES ('W34-1','W34A','W34P','01','2026-12-01','EUR')")
+            b.Sql("INSERT INTO TB_ALBC_LIN (COD_PEDIDO,NUM_LINEA,COD_ARTICULO,PRECIO_DIV,UD_REAL,KG_REAL) VALUES ('W34-1',1,'W34L',3.2,1,10)")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "NuevaOfertaDeProveedorToolStripMenuItem"))
             Dim f = Base027.Abierto("FDoc")
-            DirectCast(Base027.Ctl(f, "TTercero"), Control).Text = "H34A"
+            DirectCast(Base027.Ctl(f, "TTercero"), Control).Text = "W34A"
             DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedTab = DirectCast(Base027.Ctl(f, "TabLineas"), TabPage)
             Dim g = DirectCast(Base027.Ctl(f, "StrGrLineas"), StrControles.StrGrid).StrGr
             Dim i = g.Rows.Add()
-            g.Rows(i).Cells(3).Value = "H34L" : g.Rows(i).Cells(7).Value = "Jamón"
+            g.Rows(i).Cells(3).Value = "W34L" : g.Rows(i).Cells(7).Value = "Jamón"
             g.Rows(i).Cells(10).Value = 100 : g.Rows(i).Cells(23).Value = "G"
             ' Leaving the line at price 0: its price asked for, and taken.
             b.Dialogos.Acciones("Form") = Sub(w) Responder(w, "4")
@@ -84,23 +84,23 @@ Public Class BotonesFacturas2Tests
     Public Sub Factura_EjercicioFechaEstadoYNombres()
         Using b As New Base027
             Dim m = b.Mostrar(New LorvaRa.FMain)
-            Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, "CH34"}), String())
+            Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, "CW34"}), String())
             Dim fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
             Assert.NotEqual("", fra)
-            b.Sql("UPDATE TB_CABFACT SET EJERCICIO=NULL WHERE EJERCICIO='H34'")
-            b.Sql("UPDATE TB_CABFACT SET EJERCICIO='H34' WHERE COD_FACTURA='" & fra & "'")
+            b.Sql("UPDATE TB_CABFACT SET EJERCICIO=NULL WHERE EJERCICIO='W34'")
+            b.Sql("UPDATE TB_CABFACT SET EJERCICIO='W34' WHERE COD_FACTURA='" & fra & "'")
             Base027.Clic(Base027.Ctl(m, "VentasFraLista"))
             Dim l = Base027.Abierto("FFrasLista")
             Dim gv = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
             b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                    DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "H34"
+                                                    DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "W34"
                                                     Base027.Llamar(s, "Aceptar")
                                                     s.DialogResult = DialogResult.OK
                                                 End Sub
             Dim te = DirectCast(Base027.Ctl(l, "TEjercicio"), Control)
             GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(te, {EventArgs.Empty})
             Base027.Pausa()
-            Assert.True("H34" = te.Text, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W34" = te.Text, String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal(1, gv.RowCount)
             Assert.Equal(fra, gv.GetDataRow(0)("COD_FACTURA").ToString)
             ' An end date before the invoice's, typed: the list follows without Rehacer.
@@ -128,28 +128,28 @@ Public Class BotonesFacturas2Tests
         End Using
     End Sub
 
-    ' A deposit entry of customer H34D in FMain's list of deposit documents: Selección › Cambiar
+    ' A deposit entry of customer W34D in FMain's list of deposit documents: Selección › Cambiar
     ' propietario sets its owner.
     <Fact>
     Public Sub Depositos_CambiarPropietario()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_DEPO_CAB WHERE COD_DEPO='H34-D1'")
-            b.Sql("INSERT INTO TB_DEPO_CAB (COD_DEPO,TIPO_DOC,COD_TERCERO,FECHA) VALUES ('H34-D1','E','H34D','" & Format(Today, "yyyy-MM-dd") & "')")
+            b.Sql("DELETE FROM TB_DEPO_CAB WHERE COD_DEPO='W34-D1'")
+            b.Sql("INSERT INTO TB_DEPO_CAB (COD_DEPO,TIPO_DOC,COD_TERCERO,FECHA) VALUES ('W34-D1','E','W34D','" & Format(Today, "yyyy-MM-dd") & "')")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Llamar(m, "ListaDocumentosMenuItem_Click", m, EventArgs.Empty)
             Dim l = Base027.Abierto("FDepoDoc")
-            DirectCast(Base027.Ctl(l, "TTercero"), Control).Text = "H34D"
+            DirectCast(Base027.Ctl(l, "TTercero"), Control).Text = "W34D"
             Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
             Dim gv = DirectCast(Base027.Ctl(l, "GridView1"), GridView)
             Assert.Equal(1, gv.RowCount)
             ' Cambiar propietario: the value typed in, the change confirmed.
-            b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "H34O")
+            b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "W34O")
             b.Dialogos.Respuesta = DialogResult.Yes
             gv.SelectRow(0)
             Base027.Clic(Base027.Ctl(l, "SelCambiarPropietarioMenuItem"))
             Base027.Pausa()
             Base027.Pausa(1000)
-            Assert.True("H34O" = b.Valor("SELECT CodPropietario FROM TB_DEPO_CAB WHERE COD_DEPO='H34-D1'"), b.Valor("SELECT CodPropietario || '|' || COD_DEPO FROM TB_DEPO_CAB WHERE CodPropietario IS NOT NULL") & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W34O" = b.Valor("SELECT CodPropietario FROM TB_DEPO_CAB WHERE COD_DEPO='W34-D1'"), b.Valor("SELECT CodPropietario || '|' || COD_DEPO FROM TB_DEPO_CAB WHERE CodPropietario IS NOT NULL") & " / " & String.Join(" / ", b.Dialogos.Vistos))
             l.Close()
         End Using
     End Sub

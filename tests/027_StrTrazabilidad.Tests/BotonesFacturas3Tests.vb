@@ -188,7 +188,7 @@ Public Class BotonesFacturas3Tests
     Public Sub Lista_ExportarFacturasAA3ERP()
         Using b As New Base027
             Dim fra = ""
-            Dim l = ListaFacturas(b, "H49", Nothing, fra)
+            Dim l = ListaFacturas(b, "W49", Nothing, fra)
             Dim a3 = Respuestas.A3(b)
             a3.EjecutarSql("INSERT INTO ARTICULO (CODART, DESCART, TIPIVA) VALUES ('AFAC', 'Lomo', 'RED10')", False)
             b.Sql("UPDATE TB_LINFACT SET TIPO_PR=0, PRECIO_DIVISA=6 WHERE CODIGO='AFAC' AND COD_FACTURA='" & fra & "'")
@@ -206,10 +206,10 @@ Public Class BotonesFacturas3Tests
             Assert.Contains("Exportada " & fra, log.TextoLineas)
             log.Close()
             Dim v = Function(s As String) SL.__DB.__A_Texto(a3.DimeValorCampo(s))
-            Assert.Equal("H49|" & fra & "|60|6|66", v("SELECT CODCLI+'|'+REFERENCIA+'|'+CAST(CAST(BASE AS INT) AS VARCHAR)+'|'+CAST(CAST(TOTIVA AS INT) AS VARCHAR)+'|'+CAST(CAST(TOTDOC AS INT) AS VARCHAR) FROM CABEFACV"))
+            Assert.Equal("W49|" & fra & "|60|6|66", v("SELECT CODCLI+'|'+REFERENCIA+'|'+CAST(CAST(BASE AS INT) AS VARCHAR)+'|'+CAST(CAST(TOTIVA AS INT) AS VARCHAR)+'|'+CAST(CAST(TOTDOC AS INT) AS VARCHAR) FROM CABEFACV"))
             Dim lineas = a3.DataTable("SELECT CODART, DESCLIN, UNIDADES, PRECIO FROM LINEFACT ORDER BY NUMLINFAC").Rows.Cast(Of DataRow)
             Assert.Equal({"|" & texto, "AFAC|Lomo|10|6"}, lineas.Select(Function(r) r(0).ToString & "|" & r(1).ToString & If(r(0).ToString = "", "", "|" & Val(r(2)) & "|" & Val(r(3)))))
-            Assert.Equal("C|H49|66", v("SELECT COBPAG+'|'+CODTERCERO+'|'+CAST(CAST(IMPORTE AS INT) AS VARCHAR) FROM CARTERA"))
+            Assert.Equal("C|W49|66", v("SELECT COBPAG+'|'+CODTERCERO+'|'+CAST(CAST(IMPORTE AS INT) AS VARCHAR) FROM CARTERA"))
             a3.Conexion.Close()
             Assert.NotEqual("", b.Valor("SELECT FECHA_EXP FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
         End Using

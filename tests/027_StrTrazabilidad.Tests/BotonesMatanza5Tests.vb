@@ -1,6 +1,4 @@
-Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
-Imports Xunit
 
 ' The lots list's Selección › Exportar; the romaneo's Selección ›
 ' Exportar, Comprobar pesos and Borrar (Actual and Selección); the animal's card's age in days.
@@ -54,14 +52,14 @@ Public Class BotonesMatanza5Tests
     <Fact>
     Public Sub Partidas_ExportarSeleccion()
         Using b As New Base027
-            Lote(b, "H39A", "ES390000001|200|10")
-            Lote(b, "H39B", "ES390000002|200|10")
+            Lote(b, "W39A", "ES390000001|200|10")
+            Lote(b, "W39B", "ES390000002|200|10")
             Dim archivo = Plantilla(b, "MV39P", "MV_Partidas C", "C.Guia")
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Dim v = Vista(lista)
-                    Elegir(lista, Enumerable.Range(0, v.RowCount).First(Function(i) Convert.ToString(v.GetRowCellValue(i, "CodTercero")) = "H39B"))
+                    Elegir(lista, Enumerable.Range(0, v.RowCount).First(Function(i) Convert.ToString(v.GetRowCellValue(i, "CodTercero")) = "W39B"))
                     Responder(b, "MV39P")
                     Base027.Clic(Base027.Ctl(lista, "ExportarSeleccionMenuItem"))
                     lista.Close()
@@ -69,7 +67,7 @@ Public Class BotonesMatanza5Tests
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
             Dim texto = If(IO.File.Exists(archivo), IO.File.ReadAllText(archivo).Trim, "(sin archivo)")
             IO.File.Delete(archivo)
-            Assert.True(texto = "GUIA-H39B", texto & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(texto = "GUIA-W39B", texto & " // " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
@@ -77,7 +75,7 @@ Public Class BotonesMatanza5Tests
     <Fact>
     Public Sub Romaneo_ComprobarPesos()
         Using b As New Base027
-            Dim id = Lote(b, "H39D", "ES390000021|300|10", "ES390000022|200|10", "ES390000023|80|10")
+            Dim id = Lote(b, "W39D", "ES390000021|300|10", "ES390000022|200|10", "ES390000023|80|10")
             Dim lista As String = ""
             b.Dialogos.Acciones("FMatVRomaneo") =
                 Sub(r)
@@ -99,7 +97,7 @@ Public Class BotonesMatanza5Tests
     <Fact>
     Public Sub Romaneo_BorrarActualYSeleccion()
         Using b As New Base027
-            Dim id = Lote(b, "H39E", "ES390000031|200|10", "ES390000032|200|10", "ES390000033|200|10", "ES390000034|200|10")
+            Dim id = Lote(b, "W39E", "ES390000031|200|10", "ES390000032|200|10", "ES390000033|200|10", "ES390000034|200|10")
             b.Dialogos.Respuesta = DialogResult.Yes
             Dim hechos As New List(Of String)
             b.Dialogos.Acciones("FMatVRomaneo") =
@@ -123,7 +121,7 @@ Public Class BotonesMatanza5Tests
     <Fact>
     Public Sub FichaAnimal_EdadEnDias()
         Using b As New Base027
-            Dim id = Lote(b, "H39F", "ES390000041|200|10")
+            Dim id = Lote(b, "W39F", "ES390000041|200|10")
             Dim nacido = Today.AddDays(-400)
             b.Sql("UPDATE MV_PartidasLin SET FechaNacimiento='" & nacido.ToString("yyyy-MM-dd") & "' WHERE Id=" & id)
             Dim edad As String = ""

@@ -5,19 +5,19 @@
 ''' </summary>
 Public Class BotonesNexusTests
 
-    ' A3's company database with the effects of H37N: to collect overdue (100) and not (40, to be
-    ' received), paid (500), remitted to the bank (25); and one of H37X. The card of H37N open.
+    ' A3's company database with the effects of W37N: to collect overdue (100) and not (40, to be
+    ' received), paid (500), remitted to the bank (25); and one of W37X. The card of W37N open.
     Private Shared Function Ficha(b As Base027) As Form
         Dim a3 = Respuestas.A3(b)
-        For Each c In {(1, "H37N", -10, 100, "F", "F", CObj(DBNull.Value)), (2, "H37N", 20, 40, "T", "F", DBNull.Value), (3, "H37N", -5, 500, "F", "T", DBNull.Value),
-                       (4, "H37N", 30, 25, "F", "F", 7), (5, "H37X", -1, 60, "F", "F", DBNull.Value)}
+        For Each c In {(1, "W37N", -10, 100, "F", "F", CObj(DBNull.Value)), (2, "W37N", 20, 40, "T", "F", DBNull.Value), (3, "W37N", -5, 500, "F", "T", DBNull.Value),
+                       (4, "W37N", 30, 25, "F", "F", 7), (5, "W37X", -1, 60, "F", "F", DBNull.Value)}
             a3.EjecutarSqlParametros("INSERT INTO CARTERA (IDCARTERA,PROCEDE,PROCEDEID,COBPAG,CODTERCERO,FECHA,IMPORTE,RECIBIR,PAGADO,PADREREME) VALUES ({0},'EF',0,'C',{1},{2},{3},{4},{5},{6})",
                                      {c.Item1, c.Item2, Today.AddDays(c.Item3), c.Item4, c.Item5, c.Item6, c.Item7})
         Next
         a3.Conexion.Close()
-        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H37N'")
-        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION) VALUES ('H37N','Carnes H37N','A')")
-        Return b.Mostrar(New StrTrazabilidad.FTercero With {._CodTercero = "H37N"})
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W37N'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION) VALUES ('W37N','Carnes W37N','A')")
+        Return b.Mostrar(New StrTrazabilidad.FTercero With {._CodTercero = "W37N"})
     End Function
 
     ' The count and amount of a row, all and overdue: "n importe / n importe".
@@ -30,7 +30,7 @@ Public Class BotonesNexusTests
         Return Format(v, "#,##0.00")
     End Function
 
-    ' Actualizar datos: the pending effects of H37N (the paid one and H37X's left out), and the
+    ' Actualizar datos: the pending effects of W37N (the paid one and W37X's left out), and the
     ' overdue ones among them; the risk row is pending collection plus the discounted effects
     ' (remitted to the bank).
     <Fact>

@@ -9,43 +9,43 @@ Public Class BotonesOfertas2Tests
     <Fact>
     Public Sub Oferta_ArticulosTipicosF3YAnchos()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H44P'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H44P', 'Proveedores H44', 'P')")
-            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H44'")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H44', 'Granja H44', 'H44P', 'A')")
-            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo ='H44A'")
-            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_RECEPCION) VALUES ('H44A', 'Paleta H44', 1)")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W44P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('W44P', 'Proveedores W44', 'P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W44'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('W44', 'Granja W44', 'W44P', 'A')")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo ='W44A'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_RECEPCION) VALUES ('W44A', 'Paleta W44', 1)")
             b.Sql("DELETE FROM D_Tipos_Iva WHERE TipIva='G'")
             b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('G', 'General', 21, 5.2)")
-            b.Sql("DELETE FROM TB_ART_TIPICOS WHERE COD_TERCERO='H44'")
-            b.Sql("INSERT INTO TB_ART_TIPICOS (COD_TERCERO, COD_CENTRO, TIPO_TERCERO, COD_ARTICULO, CONCEPTO) VALUES ('H44', '~', '~', 'H44A', 'Paleta H44')")
-            b.Sql("DELETE FROM DocOfeCLin WHERE Id IN (SELECT Id FROM DocOfeCCab WHERE CodTercero='H44')")
-            b.Sql("DELETE FROM DocOfeCCab WHERE CodTercero='H44'")
+            b.Sql("DELETE FROM TB_ART_TIPICOS WHERE COD_TERCERO='W44'")
+            b.Sql("INSERT INTO TB_ART_TIPICOS (COD_TERCERO, COD_CENTRO, TIPO_TERCERO, COD_ARTICULO, CONCEPTO) VALUES ('W44', '~', '~', 'W44A', 'Paleta W44')")
+            b.Sql("DELETE FROM DocOfeCLin WHERE Id IN (SELECT Id FROM DocOfeCCab WHERE CodTercero='W44')")
+            b.Sql("DELETE FROM DocOfeCCab WHERE CodTercero='W44'")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Llamar(m, "NuevaOfertaDeProveedorToolStripMenuItem_Click", m, EventArgs.Empty)
             Dim f = Base027.Abierto("FDoc")
-            Ctrl(f, "TTercero").Text = "H44"
+            Ctrl(f, "TTercero").Text = "W44"
             Dim lista = DirectCast(Base027.Ctl(f, "ListaArtTipicos"), ListBox)
             Dim lineas = DirectCast(Base027.Ctl(Base027.Ctl(f, "StrGrLineas"), "StrGr"), DataGridView)
             ' Recientes: the supplier's usual articles; a double click and Enter add one as a line each.
             DirectCast(Base027.Ctl(f, "ChRecientes"), CheckBox).Checked = True
-            Assert.Equal({"H44A    Paleta H44"}, lista.Items.Cast(Of String))
+            Assert.Equal({"W44A    Paleta W44"}, lista.Items.Cast(Of String))
             lista.SelectedIndex = 0
             GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lista, {EventArgs.Empty})
             GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lista, {New KeyEventArgs(Keys.Enter)})
-            Assert.Equal({"H44A|Paleta H44", "H44A|Paleta H44"}, lineas.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(3).Value.ToString & "|" & r.Cells(7).Value.ToString))
+            Assert.Equal({"W44A|Paleta W44", "W44A|Paleta W44"}, lineas.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(3).Value.ToString & "|" & r.Cells(7).Value.ToString))
             ' F3 saves the offer with both lines (their VAT code typed).
             lineas.Rows(0).Cells(23).Value = "G" : lineas.Rows(1).Cells(23).Value = "G"
             GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(Keys.F3)})
-            Assert.True("2" = b.Valor("SELECT COUNT(*) FROM DocOfeCLin L JOIN DocOfeCCab C ON C.Id=L.Id WHERE C.CodTercero='H44'"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("2" = b.Valor("SELECT COUNT(*) FROM DocOfeCLin L JOIN DocOfeCCab C ON C.Id=L.Id WHERE C.CodTercero='W44'"), String.Join(" / ", b.Dialogos.Vistos))
             ' Ver precios adds the tariff's price; Mostrar los artículos típicos calculados reads them
             ' from the supplier's recent offers, over the days of Días de cálculo.
             DirectCast(Base027.Ctl(f, "TipicosVerPrecios"), ToolStripMenuItem).Checked = True
-            Assert.Matches("^H44A    Paleta H44 +0$", lista.Items(0).ToString)
+            Assert.Matches("^W44A    Paleta W44 +0$", lista.Items(0).ToString)
             DirectCast(Base027.Ctl(f, "TipicosVerPrecios"), ToolStripMenuItem).Checked = False
-            b.Sql("DELETE FROM TB_ART_TIPICOS WHERE COD_TERCERO='H44'")
+            b.Sql("DELETE FROM TB_ART_TIPICOS WHERE COD_TERCERO='W44'")
             DirectCast(Base027.Ctl(f, "TipicosCalculadosMenuItem"), ToolStripMenuItem).Checked = True
-            Assert.Equal({"H44A    Paleta H44"}, lista.Items.Cast(Of String))
+            Assert.Equal({"W44A    Paleta W44"}, lista.Items.Cast(Of String))
             b.Dialogos.Acciones("Form") = Sub(w) Responder(w, "30")
             Base027.Clic(Base027.Ctl(f, "TipicosDiasCalculoMenuItem"))
             Assert.Equal("Días de cálculo: 30", Texto(f, "TipicosDiasCalculoMenuItem"))

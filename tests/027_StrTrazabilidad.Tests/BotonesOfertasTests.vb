@@ -7,17 +7,17 @@ Imports StrTrazabilidad.StrT
 ''' </summary>
 Public Class BotonesOfertasTests
 
-    ' Suppliers H1 and H2 (type PRO) and an offer of one line for each, saved from FDoc as
+    ' Suppliers W1 and W2 (type PRO) and an offer of one line for each, saved from FDoc as
     ' Compras › Ofertas › Nueva oferta de proveedor opens it. Their ids.
     Private Shared Function Ofertas(b As Base027, m As Form) As String()
         If b.Valor("SELECT COUNT(*) FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='PRO'") = "0" Then
             b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO) VALUES ('PRO','Proveedores','P')")
         End If
-        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO IN ('H1','H2')")
-        b.Sql("DELETE FROM DocOfeCLin WHERE Id IN (SELECT Id FROM DocOfeCCab WHERE CodTercero IN ('H1','H2'))")
-        b.Sql("DELETE FROM DocOfeCCab WHERE CodTercero IN ('H1','H2')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO IN ('W1','W2')")
+        b.Sql("DELETE FROM DocOfeCLin WHERE Id IN (SELECT Id FROM DocOfeCCab WHERE CodTercero IN ('W1','W2'))")
+        b.Sql("DELETE FROM DocOfeCCab WHERE CodTercero IN ('W1','W2')")
         Dim ids As New List(Of String)
-        For Each t In {"H1", "H2"}
+        For Each t In {"W1", "W2"}
             b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_P) VALUES ('" & t & "','Proveedor " & t & "','PRO')")
             Base027.Clic(Base027.Ctl(m, "NuevaOfertaDeProveedorToolStripMenuItem"))
             Dim f = Base027.Abierto("FDoc")
@@ -59,14 +59,14 @@ Public Class BotonesOfertasTests
             fechas(1, 7).Value = Nothing
             Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
             Assert.True(ids.All(Function(i) Filas(l).Contains(i)), String.Join(" / ", Filas(l)) & " / " & String.Join(" / ", b.Dialogos.Vistos))
-            ' Filtered by reference: only H2's offer.
-            DirectCast(Base027.Ctl(l, "TReferencia"), Control).Text = "REF-H2"
+            ' Filtered by reference: only W2's offer.
+            DirectCast(Base027.Ctl(l, "TReferencia"), Control).Text = "REF-W2"
             Base027.Clic(Base027.Ctl(l, "RehacerListaMenuItem"))
             Assert.Equal({ids(1)}, Filas(l))
             ' Editar opens it in FDoc.
             Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
             Dim f = Base027.Abierto("FDoc")
-            Assert.Equal("H2", DirectCast(Base027.Ctl(f, "TTercero"), Control).Text)
+            Assert.Equal("W2", DirectCast(Base027.Ctl(f, "TTercero"), Control).Text)
             f.Close()
             ' Actual › Editar registros › -Líneas: the offer's line record.
             Dim visto As String = ""
@@ -82,7 +82,7 @@ Public Class BotonesOfertasTests
             b.Sql("DELETE FROM DocOfeCLin WHERE Id=" & ids(1))
             Base027.Clic(Base027.Ctl(l, "TSB_Editar"))
             f = Base027.Abierto("FDoc")
-            Assert.True("H2|REF-H2" = DirectCast(Base027.Ctl(f, "TTercero"), Control).Text & "|" & DirectCast(Base027.Ctl(f, "TReferencia"), Control).Text, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W2|REF-W2" = DirectCast(Base027.Ctl(f, "TTercero"), Control).Text & "|" & DirectCast(Base027.Ctl(f, "TReferencia"), Control).Text, String.Join(" / ", b.Dialogos.Vistos))
             f.Close()
             l.Close()
         End Using
@@ -130,7 +130,7 @@ Public Class BotonesOfertasTests
             Dim ids = Ofertas(b, m)
             Base027.Clic(Base027.Ctl(m, "ListaDeOfertasDeProveedorToolStripMenuItem"))
             Dim l = Base027.Abierto("FDocs")
-            DirectCast(Base027.Ctl(l, "TReferencia"), Control).Text = "REF-H1"
+            DirectCast(Base027.Ctl(l, "TReferencia"), Control).Text = "REF-W1"
             Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
             Dim g = DirectCast(Base027.Ctl(l, "StrGr"), StrControles.StrGrid).StrGr
             g.Rows(0).Selected = True

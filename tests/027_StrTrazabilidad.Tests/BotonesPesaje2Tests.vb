@@ -10,37 +10,37 @@ Public Class BotonesPesaje2Tests
     <Fact>
     Public Sub Pesaje_Ubicacion_EtiquetaTotales_UltimaPesada_PedidoActual_Piezas_Proveedor_Despiece()
         Using b As New Base027
-            Dim carpeta = Path.Combine(Path.GetTempPath(), "h34-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "etiquetas-pesaje-" & Guid.NewGuid.ToString("N"))
             Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
             Try
-                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='H34U'")
-                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('H34U', 'Camara h34')")
-                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='H34T'")
-                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PROD_TERMINADO) VALUES ('H34T', 'Total h34', '^XA^FDH34 total^FS^XZ', 1)")
-                b.Sql("DELETE FROM TB_DESPIECES WHERE COD_DESPIECE='H34D'")
-                b.Sql("INSERT INTO TB_DESPIECES (COD_DESPIECE, DESCRIPCION, ETIQUETA_TOTAL) VALUES ('H34D', 'Despiece h34', 'H34T')")
-                b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('H34E1','H34E2')")
-                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, COD_PEDIDO_VENTA, CODCAJA, DESPIECE, LOTE, FECHA_PROD) VALUES ('H34E1', 'H34A', 5, 0, 1, 'H34PV', 'H34CAJA', 'H34D', 34, '2026-12-15')")
-                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, COD_PEDIDO_VENTA, CODCAJA, DESPIECE, LOTE, FECHA_PROD) VALUES ('H34E2', 'H34A', 7, 0, 1, 'H34PV', 'H34CAJA', 'H34D', 34, '2026-12-15')")
+                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='W34U'")
+                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('W34U', 'Camara de despiece')")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='W34T'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PROD_TERMINADO) VALUES ('W34T', 'Total de caja', '^XA^FDW34 total^FS^XZ', 1)")
+                b.Sql("DELETE FROM TB_DESPIECES WHERE COD_DESPIECE='W34D'")
+                b.Sql("INSERT INTO TB_DESPIECES (COD_DESPIECE, DESCRIPCION, ETIQUETA_TOTAL) VALUES ('W34D', 'Despiece de lomo', 'W34T')")
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('W34E1','W34E2')")
+                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, COD_PEDIDO_VENTA, CODCAJA, DESPIECE, LOTE, FECHA_PROD) VALUES ('W34E1', 'W34A', 5, 0, 1, 'W34PV', 'W34CAJA', 'W34D', 34, '2026-12-15')")
+                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, COD_PEDIDO_VENTA, CODCAJA, DESPIECE, LOTE, FECHA_PROD) VALUES ('W34E2', 'W34A', 7, 0, 1, 'W34PV', 'W34CAJA', 'W34D', 34, '2026-12-15')")
                 Dim f = b.Mostrar(New StrTrazabilidad.FOpPesaje(StrTrazabilidad.FOpPesaje.TiposOperacion.PT))
                 ' Datos › Cambiar ubicación: the warehouse location picked.
-                ElegirEnLista(b, "H34U")
+                ElegirEnLista(b, "W34U")
                 Base027.Clic(Base027.Ctl(f, "CambiarUbicacionMenuItem"))
-                Assert.Equal("H34U", CStr(DirectCast(Base027.Ctl(f, "CoDetalleDestino"), ComboBox).SelectedValue))
+                Assert.Equal("W34U", CStr(DirectCast(Base027.Ctl(f, "CoDetalleDestino"), ComboBox).SelectedValue))
                 ' The totals label "..." of Etiquetas de totales.
-                ElegirEnLista(b, "H34T")
+                ElegirEnLista(b, "W34T")
                 Base027.Clic(Base027.Ctl(f, "BEtiTotales"))
-                Assert.Equal("H34T", Texto(f, "TEtiTotales"))
+                Assert.Equal("W34T", Texto(f, "TEtiTotales"))
                 ' Pesadas › Mostrar última pesada and Modificar pesada open the last one's element.
-                f._UltimoId = "H34E1"
+                f._UltimoId = "W34E1"
                 Dim vistos As String = ""
                 b.Dialogos.Acciones("FElemento") = Sub(w) vistos &= CStr(Base027.Ctl(w, "Id")) & ";"
                 Base027.Clic(Base027.Ctl(f, "MostarUltimaPesadaMenuItem"))
                 b.Dialogos.Acciones("FElemento") = Sub(w) vistos &= CStr(Base027.Ctl(w, "Id")) & ";"
                 Base027.Clic(Base027.Ctl(f, "ModificarPesadaMenuItem"))
-                Assert.Equal("H34E1;H34E1;", vistos)
+                Assert.Equal("W34E1;W34E1;", vistos)
                 ' Pesadas › Mostrar pesadas del pedido actual: the order's two weighings listed.
-                f._CodPedidoVenta = "H34PV"
+                f._CodPedidoVenta = "W34PV"
                 Base027.Clic(Base027.Ctl(f, "MostrarPesadasDelPedidoActualMenuItem"))
                 Dim g = Base027.Abierto("FGridLista")
                 Assert.Equal(2, DirectCast(Base027.Ctl(g, "_StrGrid"), DorraLor.XtraGridManager).GridV.RowCount)
@@ -51,16 +51,16 @@ Public Class BotonesPesaje2Tests
                 Base027.Clic(Base027.Ctl(f, "EscanearEtiquetasProveedorMenuItem"))
                 Assert.True(lector, String.Join(" / ", b.Dialogos.Vistos))
                 ' Etiquetas › Etiquetado de piezas: the piece weighing with this lot.
-                DirectCast(Base027.Ctl(f, "TLote"), Control).Text = "H34L"
+                DirectCast(Base027.Ctl(f, "TLote"), Control).Text = "W34L"
                 Dim piezas As String = ""
                 b.Dialogos.Acciones("FOpPesaje") = Sub(p) piezas = DirectCast(p, StrTrazabilidad.FOpPesaje).Operacion.ToString & "|" & Texto(p, "TLote")
                 Base027.Clic(Base027.Ctl(f, "EtiquetadoDePiezasToolStripMenuItem"))
-                Assert.Equal("Piezas|H34L", piezas)
+                Assert.Equal("Piezas|W34L", piezas)
                 ' Etiquetas › Repetir etiquetas del despiece: the cutting's total label for its box.
-                b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "H34CAJA")
+                b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "W34CAJA")
                 Base027.Clic(Base027.Ctl(f, "RepetirEtiquetasDelDespieceToolStripMenuItem"))
                 Base027.Pausa(500)
-                Assert.True(Directory.Exists(carpeta) AndAlso Directory.GetFiles(carpeta).Any(Function(a) File.ReadAllText(a).Contains("H34 total")), String.Join(" / ", b.Dialogos.Vistos))
+                Assert.True(Directory.Exists(carpeta) AndAlso Directory.GetFiles(carpeta).Any(Function(a) File.ReadAllText(a).Contains("W34 total")), String.Join(" / ", b.Dialogos.Vistos))
             Finally
                 Base027.Parar(etiquetadora)
             End Try
@@ -73,34 +73,34 @@ Public Class BotonesPesaje2Tests
             Dim nota As String = ""
             b.Dialogos.Acciones("FRecepcionar") = Sub(f)
                                                       Base027.Llamar(f, "FRecepcionar_Activated", f, EventArgs.Empty)
-                                                      b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "Nota h34")
+                                                      b.Dialogos.Acciones("XF_Inputbox") = Sub(w) Responder(w, "Nota de pesaje")
                                                       Base027.Clic(Base027.Ctl(f, "BObservacion"))
                                                       nota = Texto(f, "TObservacion")
                                                       f.Close()
                                                   End Sub
             StrTrazabilidad.StrT.Operaciones.Recepcion()
-            Assert.Equal("Nota h34", nota)
+            Assert.Equal("Nota de pesaje", nota)
         End Using
     End Sub
 
     <Fact>
     Public Sub ControlTiempos_Y_ListaDeElementos_PuestoElegidoDelSistema()
         Using b As New Base027
-            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM S_Puestos WHERE Puesto='H34'", False)
-            b.ST.Core.dbComunes.EjecutarSql("INSERT INTO S_Puestos (Puesto, Nombre) VALUES ('H34', 'Puesto h34')", False)
+            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM S_Puestos WHERE Puesto='W34'", False)
+            b.ST.Core.dbComunes.EjecutarSql("INSERT INTO S_Puestos (Puesto, Nombre) VALUES ('W34', 'Puesto de pesaje')", False)
             Dim m = b.Mostrar(New LorvaRa.FMain)
             ' Control de tiempos: the Puesto "..." of the filter lists the system's workstations.
             Base027.Clic(Base027.Ctl(m, "ControlDeTiemposToolStripMenuItem"))
             Dim c = Base027.Abierto("FControlTiempos")
-            ElegirEnLista(b, "H34")
+            ElegirEnLista(b, "W34")
             Base027.Clic(Base027.Ctl(c, "Button2"))
-            Assert.True(Texto(c, "TPuesto") = "H34", String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(Texto(c, "TPuesto") = "W34", String.Join(" / ", b.Dialogos.Vistos))
             ' Ventas › Albaranes › Elementos: the list's Puesto "..." the same way.
             Base027.Clic(Base027.Ctl(m, "VentasAlbElementos"))
             Dim l = Base027.Abierto("FElementosLista")
-            ElegirEnLista(b, "H34")
+            ElegirEnLista(b, "W34")
             Base027.Clic(Base027.Ctl(l, "BPuesto"))
-            Assert.True(Texto(l, "TPuesto") = "H34", String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(Texto(l, "TPuesto") = "W34", String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

@@ -9,22 +9,22 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' </summary>
 Public Class BotonesTerceros2Tests
 
-    ' Third party H34A (customer type H4C with its accounts, supplier type H4P), its centre 01, its
+    ' Third party W34A (customer type W4C with its accounts, supplier type W4P), its centre 01, its
     ' credit, and a zone, Nielsen zone, sector, market and cost centre to pick.
     Private Shared Sub Datos(b As Base027)
-        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H34A'")
-        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION,COD_TIPO_DEFECTO,COD_TIPO_P,CUENTA_VENTAS) VALUES ('H34A','Carnes H34A','A','H4C','H4P','7000099')")
-        b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='H34A'")
-        b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('H4C','H34A','01','Norte')")
-        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO IN ('H4C','H4P')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W34A'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,SITUACION,COD_TIPO_DEFECTO,COD_TIPO_P,CUENTA_VENTAS) VALUES ('W34A','Carnes W34A','A','W4C','W4P','7000099')")
+        b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='W34A'")
+        b.Sql("INSERT INTO TB_CENTROS (COD_TIPO,COD_TERCERO,COD_CENTRO,NOMBRE) VALUES ('W4C','W34A','01','Norte')")
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO IN ('W4C','W4P')")
         b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO,DS_TIPO,TIPO,CLASIFICACION,CUENTA_CLIENTE,CUENTA_VENTAS,CUENTA_PROVEEDOR,CUENTA_COMPRAS) VALUES " &
-              "('H4C','Clientes H4','C','H4MAYORISTA','4300001','7000001',NULL,NULL),('H4P','Proveedores H4','P','H4GANADERO',NULL,NULL,'4000001','6000001')")
-        b.Sql("DELETE FROM TB_CREDITOS WHERE COD_TERCERO='H34A'")
-        b.Sql("INSERT INTO TB_CREDITOS (EMPRESA,COD_TERCERO,IMP_CONCEDIDO,TOTAL_RIESGO) VALUES ('" & b.ST.Core.Sistema.Empresa.Codigo & "','H34A',5000,0)")
-        b.Sql("DELETE FROM TB_ZONAS WHERE COD_ZONA='H4Z'") : b.Sql("INSERT INTO TB_ZONAS (COD_ZONA,NOMBRE) VALUES ('H4Z','Zona H4')")
-        b.Sql("DELETE FROM TB_ZONAS_NIELSEN WHERE ZONA_NIELSEN='H4N'") : b.Sql("INSERT INTO TB_ZONAS_NIELSEN (ZONA_NIELSEN,NOMBRE) VALUES ('H4N','Nielsen H4')")
-        b.Sql("DELETE FROM TB_SECTORES WHERE SECTOR='H4S'") : b.Sql("INSERT INTO TB_SECTORES (SECTOR,NOMBRE) VALUES ('H4S','Sector H4')")
-        b.Sql("DELETE FROM TB_MERCADOS WHERE MERCADO='H4M'") : b.Sql("INSERT INTO TB_MERCADOS (MERCADO,NOMBRE) VALUES ('H4M','Mercado H4')")
+              "('W4C','Clientes W4','C','W4MAYORISTA','4300001','7000001',NULL,NULL),('W4P','Proveedores W4','P','W4GANADERO',NULL,NULL,'4000001','6000001')")
+        b.Sql("DELETE FROM TB_CREDITOS WHERE COD_TERCERO='W34A'")
+        b.Sql("INSERT INTO TB_CREDITOS (EMPRESA,COD_TERCERO,IMP_CONCEDIDO,TOTAL_RIESGO) VALUES ('" & b.ST.Core.Sistema.Empresa.Codigo & "','W34A',5000,0)")
+        b.Sql("DELETE FROM TB_ZONAS WHERE COD_ZONA='W4Z'") : b.Sql("INSERT INTO TB_ZONAS (COD_ZONA,NOMBRE) VALUES ('W4Z','Zona W4')")
+        b.Sql("DELETE FROM TB_ZONAS_NIELSEN WHERE ZONA_NIELSEN='W4N'") : b.Sql("INSERT INTO TB_ZONAS_NIELSEN (ZONA_NIELSEN,NOMBRE) VALUES ('W4N','Nielsen W4')")
+        b.Sql("DELETE FROM TB_SECTORES WHERE SECTOR='W4S'") : b.Sql("INSERT INTO TB_SECTORES (SECTOR,NOMBRE) VALUES ('W4S','Sector W4')")
+        b.Sql("DELETE FROM TB_MERCADOS WHERE MERCADO='W4M'") : b.Sql("INSERT INTO TB_MERCADOS (MERCADO,NOMBRE) VALUES ('W4M','Mercado W4')")
     End Sub
 
     ' A "..." clicked and its list (FGrDatos) answered with the row of a code; the box's text after.
@@ -52,13 +52,13 @@ Public Class BotonesTerceros2Tests
     Public Sub Ficha_ZonaNielsenSectorYMercado()
         Using b As New Base027
             Datos(b)
-            Dim f = b.Mostrar(New StrTrazabilidad.FTercero With {._CodTercero = "H34A"})
-            Assert.Equal("H4Z", Elegir(b, f, "BZona", "H4Z"))
-            Assert.Equal("H4N", Elegir(b, f, "BZonaNielsen", "H4N"))
-            Assert.Equal("H4S", Elegir(b, f, "BSector", "H4S"))
-            Assert.Equal("H4M", Elegir(b, f, "BMercado", "H4M"))
+            Dim f = b.Mostrar(New StrTrazabilidad.FTercero With {._CodTercero = "W34A"})
+            Assert.Equal("W4Z", Elegir(b, f, "BZona", "W4Z"))
+            Assert.Equal("W4N", Elegir(b, f, "BZonaNielsen", "W4N"))
+            Assert.Equal("W4S", Elegir(b, f, "BSector", "W4S"))
+            Assert.Equal("W4M", Elegir(b, f, "BMercado", "W4M"))
             Base027.Clic(Base027.Ctl(f, "BAceptar"))
-            Assert.True("H4Z|H4N|H4S|H4M" = b.Valor("SELECT COD_ZONA || '|' || ZONA_NIELSEN || '|' || SECTOR || '|' || MERCADO FROM TB_TERCEROS WHERE COD_TERCERO='H34A'"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W4Z|W4N|W4S|W4M" = b.Valor("SELECT COD_ZONA || '|' || ZONA_NIELSEN || '|' || SECTOR || '|' || MERCADO FROM TB_TERCEROS WHERE COD_TERCERO='W34A'"), String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
@@ -68,14 +68,14 @@ Public Class BotonesTerceros2Tests
     Public Sub Ficha_CuentasYRiesgo()
         Using b As New Base027
             Datos(b)
-            Dim f = b.Mostrar(New StrTrazabilidad.FTercero With {._CodTercero = "H34A"})
+            Dim f = b.Mostrar(New StrTrazabilidad.FTercero With {._CodTercero = "W34A"})
             Base027.Clic(Base027.Ctl(f, "BInfoC"))
             Base027.Clic(Base027.Ctl(f, "BInfoP"))
             Base027.Clic(Base027.Ctl(f, "BNexusRiesgo"))
             Dim v = String.Join(" / ", b.Dialogos.Vistos)
             Assert.True(v.Contains("Cliente: 4300001") AndAlso v.Contains("Ventas: 7000099"), v)
             Assert.True(v.Contains("Proveedor: 4000001") AndAlso v.Contains("Compras: 6000001"), v)
-            Assert.True(v.Contains("RIESGO ADMISIBLE DEL CLIENTE:H34A"), v)
+            Assert.True(v.Contains("RIESGO ADMISIBLE DEL CLIENTE:W34A"), v)
         End Using
     End Sub
 
@@ -84,14 +84,14 @@ Public Class BotonesTerceros2Tests
     Public Sub Centro_ZonasYCentroCoste2()
         Using b As New Base027
             Datos(b)
-            b.Sql("DELETE FROM TB_CENTROS_COSTE WHERE Centro_Coste='H4K'")
-            b.Sql("INSERT INTO TB_CENTROS_COSTE (Centro_Coste,Nombre) VALUES ('H4K','Coste H4')")
-            Dim f = b.Mostrar(New StrTrazabilidad.FTercerosCentro With {._CodTercero = "H34A", ._TipoTercero = "H4C", ._CodCentro = "01"})
-            Assert.Equal("H4Z", Elegir(b, f, "BZona", "H4Z"))
-            Assert.Equal("H4N", Elegir(b, f, "BZonaNielsen", "H4N"))
+            b.Sql("DELETE FROM TB_CENTROS_COSTE WHERE Centro_Coste='W4K'")
+            b.Sql("INSERT INTO TB_CENTROS_COSTE (Centro_Coste,Nombre) VALUES ('W4K','Coste W4')")
+            Dim f = b.Mostrar(New StrTrazabilidad.FTercerosCentro With {._CodTercero = "W34A", ._TipoTercero = "W4C", ._CodCentro = "01"})
+            Assert.Equal("W4Z", Elegir(b, f, "BZona", "W4Z"))
+            Assert.Equal("W4N", Elegir(b, f, "BZonaNielsen", "W4N"))
             b.Dialogos.Acciones("FGridLista") = Sub(g)
                                                     Dim v = DirectCast(Base027.Ctl(g, "_StrGrid"), DorraLor.XtraGridManager).GridV
-                                                    Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = "H4K")
+                                                    Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = "W4K")
                                                     v.ClearSelection()
                                                     v.FocusedRowHandle = fila
                                                     v.SelectRow(fila)
@@ -99,7 +99,7 @@ Public Class BotonesTerceros2Tests
                                                 End Sub
             Base027.Clic(Base027.Ctl(f, "BCentroCoste2"))
             Base027.Pausa()
-            Assert.True("H4K" = DirectCast(Base027.Ctl(f, "TCentroCoste2"), Control).Text, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W4K" = DirectCast(Base027.Ctl(f, "TCentroCoste2"), Control).Text, String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
@@ -110,7 +110,7 @@ Public Class BotonesTerceros2Tests
             Datos(b)
             Dim f = b.Mostrar(New StrTrazabilidad.FTercerosLista)
             Dim r = Filas(b, f.ClasificacionTiposTercerosMenuItem)
-            Assert.True(r IsNot Nothing AndAlso r.StartsWith("Clasificación de tipos de terceros:") AndAlso r.IndexOf("H4P") < r.IndexOf("H4C"), r & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(r IsNot Nothing AndAlso r.StartsWith("Clasificación de tipos de terceros:") AndAlso r.IndexOf("W4P") < r.IndexOf("W4C"), r & " / " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

@@ -1,13 +1,11 @@
-Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
-Imports Xunit
 
 ' Cattle slaughter: the grading screen's age class, halves, intervention, counters
 ' and "Solicitar nº de la canal"; the animal's card's age class and farmer; the lot card's Borrar;
 ' the lots list's Desconformar; the romaneo's price table.
 Public Class BotonesVacuno2Tests
 
-    ' A lot of farmer H34x dated today in the given state; its animals of article V34 (type VAC34),
+    ' A lot of farmer W34x dated today in the given state; its animals of article V34 (type VAC34),
     ' males of country ES born the given months ago, slaughtered today unless the lot is pending.
     Private Shared Function Lote(b As Base027, tercero As String, estado As String, ParamArray meses() As Integer) As String
         b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & tercero & "'")
@@ -44,7 +42,7 @@ Public Class BotonesVacuno2Tests
     Public Sub Clasificacion_EdadArticulo_Medias_Intervenida_Contador_YSolicitarCanal()
         Using b As New Base027
             Try
-                Dim id = Lote(b, "H34A", "E", 30, 40)
+                Dim id = Lote(b, "W34A", "E", 30, 40)
                 Dim vista As New List(Of String)
                 b.Dialogos.Respuesta = DialogResult.Yes
                 b.Dialogos.Acciones("FMatVClasificacion") =
@@ -70,7 +68,7 @@ Public Class BotonesVacuno2Tests
                 Assert.True({"2-N|V34N|Novillo 34", "310|3|307", "1", "ES340000001"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
                 Assert.Equal("V34N|N|2|310|3|1", b.Valor("SELECT CodArticulo || '|' || ClasifEdad || '|' || LinClasifEdad || '|' || CAST(PesoBruto AS INT) || '|' || CAST(Tara AS INT) || '|' || Intervenida FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=1"))
             Finally
-                b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE CodTercero LIKE 'H34%'")
+                b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE CodTercero LIKE 'W34%'")
             End Try
         End Using
     End Sub
@@ -82,8 +80,8 @@ Public Class BotonesVacuno2Tests
         Using b As New Base027
             b.Sql("DELETE FROM MV_ClasifEdad WHERE Tipo='VACUNO' AND Linea IN (341, 342)")
             b.Sql("INSERT INTO MV_ClasifEdad (Tipo, Linea, Codigo, Nombre, Pais, DiasHasta) VALUES ('VACUNO', 341, 'T', 'Ternera 34', 'ES', 365), ('VACUNO', 342, 'N', 'Novillo 34', 'ES', 99999)")
-            Dim id = Lote(b, "H34F", "P", 30)
-            b.Sql("UPDATE MV_PartidasLin SET CodTerceroUltimaExpl='H34F' WHERE Id=" & id)
+            Dim id = Lote(b, "W34F", "P", 30)
+            b.Sql("UPDATE MV_PartidasLin SET CodTerceroUltimaExpl='W34F' WHERE Id=" & id)
             Dim vista As New List(Of String)
             b.Dialogos.Acciones("FMatVPartidaLinea") =
                 Sub(l)
@@ -96,7 +94,7 @@ Public Class BotonesVacuno2Tests
                     l.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
-            Assert.True({"342-N|Novillo 34|Ganadero H34F", "H34F"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"342-N|Novillo 34|Ganadero W34F", "W34F"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
@@ -104,7 +102,7 @@ Public Class BotonesVacuno2Tests
     <Fact>
     Public Sub FichaPartida_BorrarAnimal()
         Using b As New Base027
-            Dim id = Lote(b, "H34B", "P", 10, 20)
+            Dim id = Lote(b, "W34B", "P", 10, 20)
             b.Dialogos.Respuesta = DialogResult.Yes
             Dim vista As New List(Of String)
             b.Dialogos.Acciones("FMatVPartida") =
@@ -129,14 +127,14 @@ Public Class BotonesVacuno2Tests
     <Fact>
     Public Sub Partidas_Desconformar_YRomaneoTablaDePrecios()
         Using b As New Base027
-            Dim id = Lote(b, "H34D", "D", 30)
+            Dim id = Lote(b, "W34D", "D", 30)
             b.Sql("DELETE FROM MV_Precios WHERE Tipo='VAC34'")
             b.Sql("INSERT INTO MV_Precios (Tipo, Clasificacion, Especial, PesoHasta, Precio) VALUES ('VAC34', 'R3', 0, 9999, 4.25)")
             b.Dialogos.Respuesta = DialogResult.Yes
             Dim vista As New List(Of String)
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
-                    C(lista, "TTercero").Text = "H34D"
+                    C(lista, "TTercero").Text = "W34D"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Dim v = DirectCast(DirectCast(Base027.Ctl(lista, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView, GridView)
                     v.FocusedRowHandle = 0

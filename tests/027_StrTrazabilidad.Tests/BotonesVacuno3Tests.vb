@@ -1,17 +1,15 @@
-Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
-Imports Xunit
 
 ' Cattle slaughter: the settlement items of the lots list and the romaneo's change and
 ' record-editing items.
 Public Class BotonesVacuno3Tests
 
-    ' A closed lot (state D, bought and on commission) of a farmer of type H3L whose purchase and
-    ' slaughter settlement type is H3L, with two animals of article A1.
+    ' A closed lot (state D, bought and on commission) of a farmer of type W3L whose purchase and
+    ' slaughter settlement type is W3L, with two animals of article A1.
     Private Shared Function Lote(b As Base027, tercero As String) As String
         b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & tercero & "'")
-        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION, COD_TIPO_P, MAT_TIPO_LIQC, MAT_TIPO_LIQ) VALUES ('" & tercero & "', 'Ganadero " & tercero & "', 'A', 'H3L', 'H3L', 'H3L')")
-        b.Sql("INSERT INTO MV_Partidas (Empresa, Delegacion, Fecha, CodTercero, TipoTercero, Estado, RealizarCompra, EsMaquila, EntradorTipo, EntradorCodigo) VALUES ('EMP1', '01', '" & Today.ToString("yyyy-MM-dd") & "', '" & tercero & "', 'H3L', 'D', 1, 1, 'H3L', '" & tercero & "')")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION, COD_TIPO_P, MAT_TIPO_LIQC, MAT_TIPO_LIQ) VALUES ('" & tercero & "', 'Ganadero " & tercero & "', 'A', 'W3L', 'W3L', 'W3L')")
+        b.Sql("INSERT INTO MV_Partidas (Empresa, Delegacion, Fecha, CodTercero, TipoTercero, Estado, RealizarCompra, EsMaquila, EntradorTipo, EntradorCodigo) VALUES ('EMP1', '01', '" & Today.ToString("yyyy-MM-dd") & "', '" & tercero & "', 'W3L', 'D', 1, 1, 'W3L', '" & tercero & "')")
         Dim id = b.Valor("SELECT MAX(Id) FROM MV_Partidas WHERE CodTercero='" & tercero & "'")
         For i = 1 To 2
             b.Sql("INSERT INTO MV_PartidasLin (Id, Linea, Crotal, Sexo, PesoBruto, Tara, PesoNetoConOreo, ImporteCompra, PorcOreo, CodArticulo) VALUES (" & id & ", " & i & ", 'ES33L" & id & i & "', 'M', 300, 10, 290, 1000, 0, 'A1')")
@@ -33,28 +31,28 @@ Public Class BotonesVacuno3Tests
     Public Sub Partidas_LiquidacionesFacturaYDatosDeMatanza()
         Using b As New Base027
             GetType(LorvaRa.ModInicio).GetMethod("LeerTablas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, Nothing)
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3L'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3L', 'Ganaderos H3L', 'P')")
-            b.Sql("DELETE FROM MV_TiposLiquidacion WHERE Tipo='H3L'")
-            b.Sql("INSERT INTO MV_TiposLiquidacion (Tipo, Nombre) VALUES ('H3L', 'Compra H3L')")
-            b.Sql("DELETE FROM MV_LiquidacionLinea WHERE Tipo='H3L'")
-            b.Sql("INSERT INTO MV_LiquidacionLinea (Tipo, Codigo, Nombre, Orden, Precio, TipoPrecio, TipoFra, TipoAgrupacion, FormulaCantidad, FormulaPeso) VALUES ('H3L', 'L1', 'Canales', 1, 0, 0, 'C', 'Articulo', 'COUNT(*)', 'SUM(PesoNetoConOreo)')")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W3L'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('W3L', 'Ganaderos W3L', 'P')")
+            b.Sql("DELETE FROM MV_TiposLiquidacion WHERE Tipo='W3L'")
+            b.Sql("INSERT INTO MV_TiposLiquidacion (Tipo, Nombre) VALUES ('W3L', 'Compra W3L')")
+            b.Sql("DELETE FROM MV_LiquidacionLinea WHERE Tipo='W3L'")
+            b.Sql("INSERT INTO MV_LiquidacionLinea (Tipo, Codigo, Nombre, Orden, Precio, TipoPrecio, TipoFra, TipoAgrupacion, FormulaCantidad, FormulaPeso) VALUES ('W3L', 'L1', 'Canales', 1, 0, 0, 'C', 'Articulo', 'COUNT(*)', 'SUM(PesoNetoConOreo)')")
             b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='FP' AND SERIE='LC'")
             b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('FP', 'EMP1', '01', '" & Today.Year & "', 'LC', 0)")
-            Dim elegida = Lote(b, "H33L1")
-            Dim listada = Lote(b, "H33L2")
+            Dim elegida = Lote(b, "W33L1")
+            Dim listada = Lote(b, "W33L2")
             Dim vistos As New List(Of String)
             b.Dialogos.Respuesta = DialogResult.Yes
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
                     Dim v = Vista(lista)
-                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33L1"
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "W33L1"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     v.SelectAll()
                     For Each item In {"GenerarLiquidacionesDeCompraMenuItem", "GenerarLiqMaquilaMenuItem"}
                         Base027.Clic(Base027.Ctl(lista, item))
                     Next
-                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33L2"
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "W33L2"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Base027.Clic(Base027.Ctl(lista, "GenerarLiquidacionesDeCompraToolStripMenuItem1"))
                     Fecha(b, Today)
@@ -77,10 +75,10 @@ Public Class BotonesVacuno3Tests
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
             Dim fras = Function(id As String) b.Valor("SELECT (FraCCanales IS NOT NULL) || (FraCCueros IS NOT NULL) || (FraCMatanza IS NOT NULL) || '|' || COALESCE(Liquidado, 0) FROM MV_Partidas WHERE Id=" & id)
             Assert.True("110|0" = fras(elegida) AndAlso "101|1" = fras(listada), fras(elegida) & " " & fras(listada) & " // " & String.Join(" / ", b.Dialogos.Vistos))
-            Assert.Equal(4, CInt(b.Valor("SELECT COUNT(*) FROM TB_CABFACTC WHERE COD_TERCERO IN ('H33L1', 'H33L2')")))
+            Assert.Equal(4, CInt(b.Valor("SELECT COUNT(*) FROM TB_CABFACTC WHERE COD_TERCERO IN ('W33L1', 'W33L2')")))
             ' The slaughter settlement's line counts the animals of the lot settled only.
             Assert.Equal("2|580", b.Valor("SELECT CAST(UD AS INT) || '|' || CAST(KG AS INT) FROM TB_LINFACTC WHERE COD_FACTURA=(SELECT FraCMatanza FROM MV_Partidas WHERE Id=" & listada & ")"))
-            Assert.Equal({b.Valor("SELECT FraCCanales FROM MV_Partidas WHERE Id=" & listada), "Datos de matanza de H33L2"}, vistos.ToArray)
+            Assert.Equal({b.Valor("SELECT FraCCanales FROM MV_Partidas WHERE Id=" & listada), "Datos de matanza de W33L2"}, vistos.ToArray)
         End Using
     End Sub
 
@@ -91,7 +89,7 @@ Public Class BotonesVacuno3Tests
     <Fact>
     Public Sub Romaneo_CambiarSeleccion_YEditarRegistros()
         Using b As New Base027
-            Dim id = Lote(b, "H33L3")
+            Dim id = Lote(b, "W33L3")
             Responder(b, "X", "Guia", "G-33L")
             b.Dialogos.Respuesta = DialogResult.Yes
             Dim edicion = ""

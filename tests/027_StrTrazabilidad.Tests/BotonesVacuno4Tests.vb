@@ -1,18 +1,15 @@
-Imports System.Windows.Forms
-Imports Xunit
-
 ' Cattle slaughter: the grading screen's toolbar and incidences, the animal's card's
 ' decommissions, record editor, pickers and incidence editing, and the romaneo's first activation
 ' and closing.
 Public Class BotonesVacuno4Tests
 
-    ' A lot of farmer H44x in slaughter (E) dated today with two males slaughtered today, in order;
-    ' the incidence H44 defined.
+    ' A lot of farmer W44x in slaughter (E) dated today with two males slaughtered today, in order;
+    ' the incidence W44 defined.
     Private Shared Function Lote(b As Base027, tercero As String) As String
         b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & tercero & "'")
         b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('" & tercero & "', 'Ganadero " & tercero & "', 'A')")
-        b.Sql("DELETE FROM MV_IncidenciasEvdebex WHERE Incidencia='H44'")
-        b.Sql("INSERT INTO MV_IncidenciasEvdebex (Incidencia, Descripcion) VALUES ('H44', 'Hueso 44')")
+        b.Sql("DELETE FROM MV_IncidenciasEvdebex WHERE Incidencia='W44'")
+        b.Sql("INSERT INTO MV_IncidenciasEvdebex (Incidencia, Descripcion) VALUES ('W44', 'Hueso 44')")
         b.Sql("UPDATE MV_PartidasLin SET FechaClasificacion='2000-01-01' WHERE FechaClasificacion IS NULL")
         Dim hoy = Today.ToString("yyyy-MM-dd")
         b.Sql("INSERT INTO MV_Partidas (Empresa, Delegacion, Fecha, CodTercero, Estado) VALUES ('EMP1', '01', '" & hoy & "', '" & tercero & "', 'E')")
@@ -55,7 +52,7 @@ Public Class BotonesVacuno4Tests
             Dim impresora As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
             Dim usuario = b.ST.Identificacion.Usuario
             Try
-                Dim id = Lote(b, "H44A")
+                Dim id = Lote(b, "W44A")
                 Dim orden = Function(l As Integer) b.Valor("SELECT OrdenMatanza FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=" & l)
                 Dim campo = Function(c As String) b.Valor("SELECT " & c & " FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=1")
                 Dim recibido = Etiquetadora(b, impresora)
@@ -67,7 +64,7 @@ Public Class BotonesVacuno4Tests
                     Sub(f)
                         Dim lv = DirectCast(Base027.Ctl(f, "LvInc"), ListView)
                         DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedTab = DirectCast(Base027.Ctl(f, "TabPage2"), TabPage)
-                        Incidencia(b, "H44", "3")
+                        Incidencia(b, "W44", "3")
                         Base027.Clic(Base027.Ctl(f, "TSB_IncNuevo"))
                         vista.Add(lv.Items(0).Text)
                         lv.Items(0).Selected = True
@@ -77,7 +74,7 @@ Public Class BotonesVacuno4Tests
                         lv.Items(0).Selected = True
                         Base027.Clic(Base027.Ctl(f, "TSB_IncBorrar"))
                         vista.Add(b.Valor("SELECT COUNT(*) FROM MV_Incidencias WHERE Id=" & id))
-                        Registro(b, "Crotal2", "H44C2")
+                        Registro(b, "Crotal2", "W44C2")
                         Base027.Clic(Base027.Ctl(f, "EditarRegistroMenuItem"))
                         vista.Add(campo("Crotal2"))
                         Responder(b, "280")
@@ -103,7 +100,7 @@ Public Class BotonesVacuno4Tests
                     End Sub
                 StrTrazabilidad.StrT.Doc.MatV.Clasificacion.PantallaClasificacion(Nothing)
                 Dim c1 = "ES44" & id & "1", c2 = "ES44" & id & "2"
-                Assert.True({"H44", "H44:5", "0", "H44C2", "280", c2 & "|R3", c1, c2, "-|-"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.True({"W44", "W44:5", "0", "W44C2", "280", c2 & "|R3", c1, c2, "-|-"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
                 Assert.True(recibido.Wait(10000), String.Join(vbLf, b.Dialogos.Vistos))
                 Assert.Contains("^FDGenerica 44^FS", recibido.Result)
             Finally
@@ -111,8 +108,8 @@ Public Class BotonesVacuno4Tests
                 impresora.Stop()
                 b.Sql("UPDATE TB_ETIQ_PUESTOS SET Serie_Puerto='9100' WHERE Puesto='001'")
                 b.ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(0)
-                b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE CodTercero LIKE 'H44%'")
-                b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero LIKE 'H44%')")
+                b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE CodTercero LIKE 'W44%'")
+                b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero LIKE 'W44%')")
             End Try
         End Using
     End Sub
@@ -123,11 +120,11 @@ Public Class BotonesVacuno4Tests
     <Fact>
     Public Sub FichaAnimal_Decomisos_EditarIncidencia_Registro_YRazaYSexo()
         Using b As New Base027
-            Dim id = Lote(b, "H44F")
+            Dim id = Lote(b, "W44F")
             b.Sql("UPDATE MV_Partidas SET Estado='P' WHERE Id=" & id)
-            b.Sql("INSERT INTO MV_Incidencias (Id, Linea, Incidencia, Descripcion, NetoDecomisado) VALUES (" & id & ", 1, 'H44', 'Hueso 44', 2)")
-            b.Sql("DELETE FROM MV_Razas WHERE Raza='H44'")
-            b.Sql("INSERT INTO MV_Razas (Raza, Descripcion) VALUES ('H44', 'Raza 44')")
+            b.Sql("INSERT INTO MV_Incidencias (Id, Linea, Incidencia, Descripcion, NetoDecomisado) VALUES (" & id & ", 1, 'W44', 'Hueso 44', 2)")
+            b.Sql("DELETE FROM MV_Razas WHERE Raza='W44'")
+            b.Sql("INSERT INTO MV_Razas (Raza, Descripcion) VALUES ('W44', 'Raza 44')")
             b.Sql("DELETE FROM MV_Sexos WHERE Sexo='H'")
             b.Sql("INSERT INTO MV_Sexos (Sexo, Descripcion) VALUES ('H', 'Hembra')")
             Dim vista As New List(Of String)
@@ -158,8 +155,8 @@ Public Class BotonesVacuno4Tests
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarLinea(CInt(id), 1)
             b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE Id=" & id)
-            b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero LIKE 'H44%')")
-            Assert.True({"Decomisos|H44:2", "6", "ES44X|ES44X", "H44|Raza 44", "H|Hembra"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero LIKE 'W44%')")
+            Assert.True({"Decomisos|W44:2", "6", "ES44X|ES44X", "W44|Raza 44", "H|Hembra"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
@@ -168,7 +165,7 @@ Public Class BotonesVacuno4Tests
     <Fact>
     Public Sub Romaneo_FiltroSeleccionaAlEntrar_YAlCerrarGuardaLaDisposicion()
         Using b As New Base027
-            Dim id = Lote(b, "H44R")
+            Dim id = Lote(b, "W44R")
             Dim layout = DorraLor.XtraGridManager.sh_DimeArchivoLayout("StrT_MatVRomaneo", "")
             If IO.File.Exists(layout) Then IO.File.Delete(layout)
             Dim seleccion = -1
@@ -177,7 +174,7 @@ Public Class BotonesVacuno4Tests
                     ' No window manager under the test run: the activation is called as the program's.
                     Base027.Llamar(r, "FMatVRomaneo_Activated", r, EventArgs.Empty)
                     Dim t = DirectCast(Base027.Ctl(r, "TCentro"), TextBox)
-                    t.Text = "H44"
+                    t.Text = "W44"
                     t.SelectionLength = 0
                     GetType(Control).GetMethod("OnEnter", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(t, {EventArgs.Empty})
                     Base027.Pausa()
@@ -188,7 +185,7 @@ Public Class BotonesVacuno4Tests
             Assert.Equal(3, seleccion)
             Assert.True(IO.File.Exists(layout), layout)
             b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE Id=" & id)
-            b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero LIKE 'H44%')")
+            b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id IN (SELECT Id FROM MV_Partidas WHERE CodTercero LIKE 'W44%')")
         End Using
     End Sub
 

@@ -1,6 +1,4 @@
-Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
-Imports Xunit
 
 ' Cattle slaughter: the buttons, "..." pickers and menu items of the lots list, the lot's
 ' card, the romaneo and the pigs' first-grade prices,
@@ -26,7 +24,7 @@ Public Class BotonesVacunoTests
     ' The lots of these tests taken out of slaughter, so that the grading screen of later tests does
     ' not find their animals.
     Private Shared Sub Recoger(b As Base027)
-        b.Sql("UPDATE MV_Partidas SET Estado='D' WHERE Estado='E' AND CodTercero LIKE 'H33%'")
+        b.Sql("UPDATE MV_Partidas SET Estado='D' WHERE Estado='E' AND CodTercero LIKE 'W33%'")
     End Sub
 
     Private Shared Function Vista(f As Form) As GridView
@@ -54,24 +52,24 @@ Public Class BotonesVacunoTests
     <Fact>
     Public Sub Partidas_FiltroElegido_ComenzarLaActual_SuRomaneoYSuFicha()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3T'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3T', 'Tratantes H33', 'P')")
-            Dim id = Lote(b, "H33A", "P", "ES331000001|M|0|0", "ES331000002|H|0|0")
-            Lote(b, "H33B", "P", "ES332000001|M|0|0")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W3T'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('W3T', 'Tratantes W33', 'P')")
+            Dim id = Lote(b, "W33A", "P", "ES331000001|M|0|0", "ES331000002|H|0|0")
+            Lote(b, "W33B", "P", "ES332000001|M|0|0")
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
-                    ElegirCodigo(b, "H33A")
+                    ElegirCodigo(b, "W33A")
                     Base027.Clic(Base027.Ctl(lista, "BTercero"))
                     Fecha(b, Today)
                     Base027.Clic(Base027.Ctl(lista, "BFechaDesde"))
                     vistos.Add(Texto(lista, "TTercero") & "|" & Texto(lista, "LTercero") & "|" & Texto(lista, "TFechaDesde"))
                     ' The other pickers and calendars of the filter fill their boxes.
-                    ElegirCodigo(b, "H3T")
+                    ElegirCodigo(b, "W3T")
                     Base027.Clic(Base027.Ctl(lista, "BTipo"))
-                    ElegirCodigo(b, "H33B")
+                    ElegirCodigo(b, "W33B")
                     Base027.Clic(Base027.Ctl(lista, "BEntradorCodigo"))
-                    ElegirCodigo(b, "H3T")
+                    ElegirCodigo(b, "W3T")
                     Base027.Clic(Base027.Ctl(lista, "BEntradorTipo"))
                     vistos.Add(Texto(lista, "TTipo") & "|" & Texto(lista, "LTipo") & "|" & Texto(lista, "TEntradorCodigo") & "|" & Texto(lista, "TEntradorTipo"))
                     Dim fechas As New List(Of String)
@@ -88,7 +86,7 @@ Public Class BotonesVacunoTests
                     For Each c In {"TSB_Copiar", "CopiarListaMenuItem"}
                         Clipboard.Clear()
                         Base027.Clic(Base027.Ctl(lista, c))
-                        vistos.Add(Clipboard.GetText().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length & "|" & Clipboard.GetText().Contains(vbTab & "H33A" & vbTab))
+                        vistos.Add(Clipboard.GetText().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length & "|" & Clipboard.GetText().Contains(vbTab & "W33A" & vbTab))
                     Next
                     v.FocusedRowHandle = 0
                     Base027.Clic(Base027.Ctl(lista, "ActualComenzarMatanzaMenuItem"))
@@ -113,7 +111,7 @@ Public Class BotonesVacunoTests
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
             Dim dias = String.Join(",", Enumerable.Range(0, 5).Select(Function(i) Format(Today.AddDays(i), "d")))
-            Assert.True({"H33A|Ganadero H33A|" & Format(Today, "d"), "H3T|Tratantes H33|H33B|H3T", dias, "H33A", "2|True", "2|True", id & "|2", id & "|2", id & "|H33A", "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"W33A|Ganadero W33A|" & Format(Today, "d"), "W3T|Tratantes W33|W33B|W3T", dias, "W33A", "2|True", "2|True", id & "|2", id & "|2", id & "|W33A", "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("E|2", b.Valor("SELECT Estado || '|' || (SELECT COUNT(*) FROM MV_PartidasLin L WHERE L.Id=C.Id AND OrdenMatanza IS NOT NULL) FROM MV_Partidas C WHERE Id=" & id))
             Recoger(b)
         End Using
@@ -129,9 +127,9 @@ Public Class BotonesVacunoTests
         Using b As New Base027
             b.Sql("DELETE FROM MV_Sexos WHERE Sexo IN ('M', 'H')")
             b.Sql("INSERT INTO MV_Sexos (Sexo, Descripcion) VALUES ('M', 'Macho'), ('H', 'Hembra')")
-            Dim id = Lote(b, "H33C", "E", "ES333000001|M|300|20", "ES333000002|H|280|20")
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3R'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3R', 'Recria H33', 'P')")
+            Dim id = Lote(b, "W33C", "E", "ES333000001|M|300|20", "ES333000002|H|280|20")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W3R'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('W3R', 'Recria W33', 'P')")
             b.Sql("DELETE FROM MV_Razas WHERE Raza='R33'")
             b.Sql("INSERT INTO MV_Razas (Raza, Descripcion) VALUES ('R33', 'Raza 33')")
             b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='AV33'")
@@ -139,7 +137,7 @@ Public Class BotonesVacunoTests
             Dim sistema As SL.__DB = b.ST.Core.Conexion.Db(NorsaNia.__Conexion.BasesDeDatos.Config)
             sistema.EjecutarSql("DELETE FROM L_Paises WHERE Pais='Z3'", False)
             sistema.EjecutarSql("INSERT INTO L_Paises (Pais, Nombre, PaisOrigen, PaisCrianza) VALUES ('Z3', 'Pais 33', 1, 1)", False)
-            b.Sql("UPDATE MV_PartidasLin SET IdElem='H33C2' WHERE Id=" & id & " AND Linea=2")
+            b.Sql("UPDATE MV_PartidasLin SET IdElem='W33C2' WHERE Id=" & id & " AND Linea=2")
             b.Dialogos.Respuesta = DialogResult.Yes
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatVRomaneo") =
@@ -188,9 +186,9 @@ Public Class BotonesVacunoTests
                     Base027.Clic(Base027.Ctl(r, "AnularClasificaciónDelÚltimoToolStripMenuItem"))
                     vistos.AddRange(b.Dialogos.Vistos.Skip(antes).Select(Function(x) If(x.Contains("Sólo el usuario STR"), "sólo STR", x)))
                     ' The other pickers and calendars of the filter fill their boxes.
-                    ElegirCodigo(b, "H33C")
+                    ElegirCodigo(b, "W33C")
                     Base027.Clic(Base027.Ctl(r, "BTercero"))
-                    ElegirCodigo(b, "H3R")
+                    ElegirCodigo(b, "W3R")
                     Base027.Clic(Base027.Ctl(r, "BTipo"))
                     For Each p In {"BRaza|Raza 33", "BArticulo|Vaca 33", "BPaisOrigen|Pais 33", "BPaisCrianza|Pais 33"}
                         Dim bp = p.Split("|"c)
@@ -214,7 +212,7 @@ Public Class BotonesVacunoTests
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
             Dim dias = String.Join(",", Enumerable.Range(0, 4).Select(Function(i) Format(Today.AddDays(-i), "d")))
-            Assert.True({"H|ES333000002", "ES333000002", "H33C2", "ES333000002", "True", "True", "sólo STR", "H33C|Ganadero H33C|H3R|Recria H33|R33|AV33|Z3|Z3", dias, "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"H|ES333000002", "ES333000002", "W33C2", "ES333000002", "True", "True", "sólo STR", "W33C|Ganadero W33C|W3R|Recria W33|R33|AV33|Z3|Z3", dias, "False"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("1:300|-|- 2:310|290|733", b.Valor("SELECT GROUP_CONCAT(Linea || ':' || CAST(PesoBruto AS INTEGER) || '|' || COALESCE(CAST(PesoNeto AS INTEGER), '-') || '|' || COALESCE(Precinto3, '-'), ' ') FROM (SELECT * FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)"))
             Recoger(b)
         End Using
@@ -229,11 +227,11 @@ Public Class BotonesVacunoTests
     <Fact>
     Public Sub Partida_TipoYTransportistaElegidos_FechaPesosYLiquidacionPrevista()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3P'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3P', 'Ganaderos H33', 'P')")
-            Dim otro = Lote(b, "H33G", "P", "ES336000001|M|0|0")
-            Dim id = Lote(b, "H33D", "P", "ES334000001|M|300|20", "ES334000002|H|250|10")
-            b.Sql("UPDATE TB_TERCEROS SET COD_TIPO_DEFECTO='H3P' WHERE COD_TERCERO='H33D'")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W3P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('W3P', 'Ganaderos W33', 'P')")
+            Dim otro = Lote(b, "W33G", "P", "ES336000001|M|0|0")
+            Dim id = Lote(b, "W33D", "P", "ES334000001|M|300|20", "ES334000002|H|250|10")
+            b.Sql("UPDATE TB_TERCEROS SET COD_TIPO_DEFECTO='W3P' WHERE COD_TERCERO='W33D'")
             b.Sql("INSERT INTO MV_Incidencias (Id, Linea, Incidencia, Descripcion) VALUES (" & id & ", 1, 'HIG', 'Hígado')")
             Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
             For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
@@ -248,23 +246,23 @@ Public Class BotonesVacunoTests
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartida") =
                 Sub(p)
-                    ElegirCodigo(b, "H3P")
+                    ElegirCodigo(b, "W3P")
                     Base027.Clic(Base027.Ctl(p, "BTipoTercero"))
                     vistos.Add(Texto(p, "LTipoTercero") & "|" & Texto(p, "LTipoTerceroNombre"))
-                    ElegirCodigo(b, "H3P")
+                    ElegirCodigo(b, "W3P")
                     Base027.Clic(Base027.Ctl(p, "BTteTipo"))
                     vistos.Add(Texto(p, "LTteTipo") & "|" & Texto(p, "LTteTipoNombre"))
                     ' The third party's, the broker's and the carrier's codes from the suppliers of the
                     ' type; the broker's type; the closing date's calendar.
                     For Each c In {"BTercero", "BEntradorTercero", "BTteCodigo"}
                         b.Dialogos.Acciones("FSeleccion") = Sub(x)
-                                                                DirectCast(Base027.Ctl(x, "TFiltro"), Control).Text = "H33D"
+                                                                DirectCast(Base027.Ctl(x, "TFiltro"), Control).Text = "W33D"
                                                                 Base027.Llamar(x, "Aceptar")
                                                                 x.DialogResult = DialogResult.OK
                                                             End Sub
                         Base027.Clic(Base027.Ctl(p, c))
                     Next
-                    ElegirCodigo(b, "H3P")
+                    ElegirCodigo(b, "W3P")
                     Base027.Clic(Base027.Ctl(p, "BEntradorTipo"))
                     Fecha(b, Today.AddDays(3))
                     Base027.Clic(Base027.Ctl(p, "BFechaCierre"))
@@ -335,10 +333,10 @@ Public Class BotonesVacunoTests
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(id))
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro IN ('MatVFmtLiqPrevista', 'MatVFmtLiqTalon')")
             b.ST.Core.IniciarParametros = True
-            Assert.True({"H3P|Ganaderos H33", "H3P|Ganaderos H33", "H33D|Ganadero H33D|H33D|Ganadero H33D|H33D|Ganadero H33D|H3P|" & Format(Today.AddDays(3), "d"),
+            Assert.True({"W3P|Ganaderos W33", "W3P|Ganaderos W33", "W33D|Ganadero W33D|W33D|Ganadero W33D|W33D|Ganadero W33D|W3P|" & Format(Today.AddDays(3), "d"),
                          "1:ES334000001,2:ES334000002", "ES334000001", "HIG", "True", "Precios de la partida " & id, "Precios de la partida " & id,
                          "La partida " & id & " debe estar en definitiva para liquidarla", "vista previa", "True|True"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
-            Assert.Equal("H3P|" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "|1|280|1", b.Valor("SELECT TipoTercero || '|' || substr(Fecha, 1, 10) || '|' || N_Animales || '|' || CAST(PesoNeto AS INTEGER) || '|' || Liquidado FROM MV_Partidas WHERE Id=" & id))
+            Assert.Equal("W3P|" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "|1|280|1", b.Valor("SELECT TipoTercero || '|' || substr(Fecha, 1, 10) || '|' || N_Animales || '|' || CAST(PesoNeto AS INTEGER) || '|' || Liquidado FROM MV_Partidas WHERE Id=" & id))
             Assert.Equal("280|2.5 ES334000002", b.Valor("SELECT GROUP_CONCAT(CAST(PesoNeto AS INTEGER) || '|' || PrecioCompra, ' ') FROM MV_PartidasLin WHERE Id=" & id) & " " & b.Valor("SELECT GROUP_CONCAT(Crotal, ',') FROM MV_PartidasLin WHERE Crotal='ES334000002' AND Id=" & otro))
         End Using
     End Sub
@@ -348,7 +346,7 @@ Public Class BotonesVacunoTests
     <Fact>
     Public Sub PreciosPrimera_ProveedorElegido_FiltraLaLista()
         Using b As New Base027
-            For Each t In {"H33E", "H33F"}
+            For Each t In {"W33E", "W33F"}
                 b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & t & "'")
                 b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('" & t & "', 'Granja " & t & "', 'A')")
                 b.Sql("DELETE FROM TB_CABLIQ WHERE COD_LIQ='L" & t & "'")
@@ -359,14 +357,14 @@ Public Class BotonesVacunoTests
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatPPreciosPrimera") =
                 Sub(f)
-                    ElegirCodigo(b, "H33F")
+                    ElegirCodigo(b, "W33F")
                     Base027.Clic(Base027.Ctl(f, "BCliente"))
                     Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
                     vistos.Add(Texto(f, "TCliente") & "|" & String.Join(",", DirectCast(Base027.Ctl(f, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text)))
                     f.Close()
                 End Sub
             StrTrazabilidad.ClMatanzaPorcino.Liquidaciones.PantallaPreciosPrimera(Nothing)
-            Assert.True({"H33F|LH33F,TOTAL"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"W33F|LW33F,TOTAL"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
@@ -377,12 +375,12 @@ Public Class BotonesVacunoTests
     <Fact>
     Public Sub Partidas_ConformarListaDeElementosAnularYBorrar()
         Using b As New Base027
-            Dim id = Lote(b, "H33H", "E", "ES337000001|M|300|20")
-            Dim id2 = Lote(b, "H33H", "E", "ES337000002|M|300|20")
+            Dim id = Lote(b, "W33H", "E", "ES337000001|M|300|20")
+            Dim id2 = Lote(b, "W33H", "E", "ES337000002|M|300|20")
             b.Sql("UPDATE MV_PartidasLin SET Clasificacion='R3' WHERE Id IN (" & id & ", " & id2 & ")")
             b.Dialogos.Respuesta = DialogResult.Yes
             Dim vistos As New List(Of String)
-            Dim Estados = Function() b.Valor("SELECT GROUP_CONCAT(Estado || CASE WHEN FechaAnulacion IS NULL THEN '' ELSE '-anulada' END, ',') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='H33H' ORDER BY Id)")
+            Dim Estados = Function() b.Valor("SELECT GROUP_CONCAT(Estado || CASE WHEN FechaAnulacion IS NULL THEN '' ELSE '-anulada' END, ',') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='W33H' ORDER BY Id)")
             Dim Borrar = Sub(lista As Form, c As String)
                              Dim antes = b.Dialogos.Vistos.Count
                              Base027.Clic(Base027.Ctl(lista, c))
@@ -390,7 +388,7 @@ Public Class BotonesVacunoTests
                          End Sub
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
-                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33H"
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "W33H"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Dim v = Vista(lista)
                     b.Dialogos.Acciones("FEdRegistro") = Sub(w)
@@ -399,7 +397,7 @@ Public Class BotonesVacunoTests
                                                          End Sub
                     v.FocusedRowHandle = 0
                     Base027.Clic(Base027.Ctl(lista, "EdCabeceraMenuItem"))
-                    vistos.Add(b.Valor("SELECT GROUP_CONCAT(COALESCE(Guia, '-'), ',') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='H33H' ORDER BY Id)") & "|" & v.GetRowCellValue(0, "Guia").ToString)
+                    vistos.Add(b.Valor("SELECT GROUP_CONCAT(COALESCE(Guia, '-'), ',') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='W33H' ORDER BY Id)") & "|" & v.GetRowCellValue(0, "Guia").ToString)
                     v.FocusedRowHandle = 0
                     Maestro(b, vistos, lista, "EdLineasMenuItem")
                     v.FocusedRowHandle = 0
@@ -430,7 +428,7 @@ Public Class BotonesVacunoTests
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
             Assert.True({"G-33H,-|G-33H", "Animales de sacrificio:1", "D,E", "D,D", "ES337000001", "borrar rehusado", "borrar rehusado", "D-anulada,D|1", "D-anulada,D-anulada|0"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
-            Assert.Equal("Guia errónea|ADMIN Sin guia|ADMIN", b.Valor("SELECT GROUP_CONCAT(MotivoAnulacion || '|' || UsuarioAnulacion, ' ') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='H33H' ORDER BY Id)"))
+            Assert.Equal("Guia errónea|ADMIN Sin guia|ADMIN", b.Valor("SELECT GROUP_CONCAT(MotivoAnulacion || '|' || UsuarioAnulacion, ' ') FROM (SELECT * FROM MV_Partidas WHERE CodTercero='W33H' ORDER BY Id)"))
         End Using
     End Sub
 
@@ -462,8 +460,8 @@ Public Class BotonesVacunoTests
     <Fact>
     Public Sub Partidas_YRomaneo_Imprimir_SalenEnLaImpresora()
         Using b As New Base027
-            Lote(b, "H33J", "P", "ES338000001|M|0|0")
-            Dim id = Lote(b, "H33J", "E", "ES338000002|M|300|20")
+            Lote(b, "W33J", "P", "ES338000001|M|0|0")
+            Dim id = Lote(b, "W33J", "E", "ES338000002|M|300|20")
             Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
             For Each t In {"ZI_INFORMES", "ZI_SECCIONES", "ZI_OBJETOS"}
                 b.Sql("DELETE FROM " & t & " WHERE INFORME IN ('MVP33', 'RMEM33')")
@@ -480,7 +478,7 @@ Public Class BotonesVacunoTests
             Dim hechos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
-                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33J"
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "W33J"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Vista(lista).FocusedRowHandle = 0
                     hechos.Add(Impresos(b, lista, "TSB_Imprimir", 1))
@@ -521,7 +519,7 @@ Public Class BotonesVacunoTests
     <Fact>
     Public Sub Partidas_YRomaneo_ContadoresListadosYMaestroDeLineas()
         Using b As New Base027
-            Dim id = Lote(b, "H33K", "E", "ES339000001|M|300|20")
+            Dim id = Lote(b, "W33K", "E", "ES339000001|M|300|20")
             b.Sql("UPDATE MV_Partidas SET Guia='GUIA-33K' WHERE Id=" & id)
             Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "mv33-" & Guid.NewGuid.ToString("N") & ".txt")
             b.Sql("DELETE FROM ZE_EXPORT_CAB WHERE CODIGO='MV33X'") : b.Sql("DELETE FROM ZE_EXPORT_SECC WHERE CODIGO='MV33X'") : b.Sql("DELETE FROM ZE_EXPORT_OBJ WHERE CODIGO='MV33X'")
@@ -529,20 +527,20 @@ Public Class BotonesVacunoTests
             b.Sql("INSERT INTO ZE_EXPORT_SECC (CODIGO, SECCION, ORDEN, NOMBRE, TIPO, SALTO_LINEA, CAMPOS1, TABLAS, ORDENACION, TIPO_DATOS, SEPARADOR_CAMPOS) VALUES ('MV33X', 1, 1, 'L', 'N', '1', 'C.Guia,C.CodTercero', 'MV_Partidas C', 'C.Id', 'L', ';')")
             b.Sql("INSERT INTO ZE_EXPORT_OBJ (CODIGO, SECCION, OBJETO, ORDEN, TIPO, VALOR) VALUES ('MV33X', 1, 1, 1, 'C', 'Guia')")
             b.Sql("INSERT INTO ZE_EXPORT_OBJ (CODIGO, SECCION, OBJETO, ORDEN, TIPO, VALOR) VALUES ('MV33X', 1, 2, 2, 'C', 'CodTercero')")
-            b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='MP' AND SERIE='H33'")
-            b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('MP', 'EMP1', '01', '" & Today.Year & "', 'H33', 7)")
+            b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='MP' AND SERIE='W33'")
+            b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('MP', 'EMP1', '01', '" & Today.Year & "', 'W33', 7)")
             b.Sql("DELETE FROM D_Listados WHERE Codigo IN ('MV33', 'RV33', 'RV34')")
             b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, Orden, ISql) VALUES ('MV33', 'Lotes 33', 'MatV', 1, 'SELECT C.Id FROM {C} C'), ('RV33', 'Canales 33', 'RomV', 1, 'SELECT L.Id FROM MV_PartidasLin L'), ('RV34', 'Canales 34', 'RomV', 2, 'SELECT L.Id FROM MV_PartidasLin L')")
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
                     b.Dialogos.Acciones("FGrDatos") = Sub(g)
-                                                          vistos.Add(g.Text & ":" & DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(x) x.Text = "H33")))
+                                                          vistos.Add(g.Text & ":" & DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(x) x.Text = "W33")))
                                                           g.Close()
                                                       End Sub
                     Base027.Clic(Base027.Ctl(lista, "ContadoresMenuItem"))
                     Maestro(b, vistos, lista, "DefinirListadosPantallaMenuItem")
-                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "H33K"
+                    DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "W33K"
                     Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
                     Responder(b, "MV33X")
                     Base027.Clic(Base027.Ctl(lista, "ExportarAArchivoDeTextoelementosDelFiltroActualToolStripMenuItem"))
@@ -558,7 +556,7 @@ Public Class BotonesVacunoTests
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
             IO.File.Delete(archivo)
-            Dim esperado = {"Contadores:True", "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='MatV'"), "GUIA-33K;H33K", "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='RomV'"),
+            Dim esperado = {"Contadores:True", "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='MatV'"), "GUIA-33K;W33K", "Listados:" & b.Valor("SELECT COUNT(*) FROM D_Listados WHERE Tipo='RomV'"),
                             "Animales de sacrificio:" & b.Valor("SELECT COUNT(*) FROM MV_PartidasLin")}
             Assert.True(esperado.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Recoger(b)
@@ -570,7 +568,7 @@ Public Class BotonesVacunoTests
     <Fact>
     Public Sub Romaneo_Anular_SacaLasCanalesDeLaMatanza()
         Using b As New Base027
-            Dim id = Lote(b, "H33L", "E", "ES330100001|M|0|0", "ES330100002|M|0|0", "ES330100003|M|300|20")
+            Dim id = Lote(b, "W33L", "E", "ES330100001|M|0|0", "ES330100002|M|0|0", "ES330100003|M|300|20")
             b.Sql("UPDATE MV_PartidasLin SET Precinto1='P1', FechaClasificacion='" & Today.ToString("yyyy-MM-dd") & "' WHERE Id=" & id & " AND Linea=3")
             b.Sql("UPDATE MV_PartidasLin SET Precinto1='P1' WHERE Id=" & id & " AND Linea=1")
             Dim Estado = Function() b.Valor("SELECT GROUP_CONCAT(Linea || ':' || CASE WHEN OrdenMatanza IS NULL THEN '-' ELSE 'o' END || COALESCE(Precinto1, '-'), ' ') FROM (SELECT * FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)")

@@ -20,12 +20,12 @@ Public Class BotonesVarios7Tests
     Public Sub Lista_EmailEdiYExportacion()
         Using b As New Base027
             Dim fra = ""
-            Dim l = ListaFacturas(b, "HK1", Nothing, fra)
+            Dim l = ListaFacturas(b, "CL1", Nothing, fra)
             Dim v = Function(c As String) b.Valor("SELECT " & c & " FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'")
             Dim dir = IO.Path.Combine(IO.Path.GetTempPath, "FrasHK-" & Guid.NewGuid.ToString("N"))
             IO.Directory.CreateDirectory(dir)
-            b.Sql("UPDATE TB_TERCEROS SET EMAIL='hk1@hk1.es', EAN='8400000000011' WHERE COD_TERCERO='HK1'")
-            b.Sql("UPDATE TB_CENTROS SET EDI_EanComprador='8400000000028', EDI_EanReceptorMercancia='8400000000035', EDI_EanEmisorFra='8400000000042', EDI_EanReceptorFra='8400000000059' WHERE COD_TERCERO='HK1'")
+            b.Sql("UPDATE TB_TERCEROS SET EMAIL='compras@cliente1.es', EAN='8400000000011' WHERE COD_TERCERO='CL1'")
+            b.Sql("UPDATE TB_CENTROS SET EDI_EanComprador='8400000000028', EDI_EanReceptorMercancia='8400000000035', EDI_EanEmisorFra='8400000000042', EDI_EanReceptorFra='8400000000059' WHERE COD_TERCERO='CL1'")
             Informe(b, "HKF", "TB_CABFACT", "COD_FACTURA")
             Parametros(b, {"FraVCodImpresion", "HKF"}, {"FraVRutaCarpetaPdf", dir}, {"Mail_SmtpServidor", "localhost"}, {"Mail_De", "fras@hk.es"},
                        {"Mail_SmtpPassword", "x"}, {"MailFraV_Para", "##EMAIL##"}, {"MailFraV_Asunto", "Factura {{COD_FRA}}"})
@@ -34,7 +34,7 @@ Public Class BotonesVarios7Tests
             Dim antes = Correos()
             Todas(l) : Base027.Clic(Base027.Ctl(l, "SeleccionEnviarPorEmailMenuItem"))
             Dim eml = IO.File.ReadAllText(Correos().Except(antes).Single)
-            Assert.Contains("hk1@hk1.es", eml)
+            Assert.Contains("compras@cliente1.es", eml)
             Assert.Contains("Factura_" & fra.Replace("~", "_") & ".pdf", eml)
             Assert.Equal("D|ADMIN", v("ESTADO+'|'+EmailUsuario"))
             ' EDI: the file named in the save dialog.
@@ -59,7 +59,7 @@ Public Class BotonesVarios7Tests
             Parametros(b, {"FraVCodExport", "+HKX"})
             Todas(l) : Base027.Clic(Base027.Ctl(l, "ExportarFacturasMenuItem"))
             Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
-            Assert.Equal("HK1|6.05", SL.__DB.__A_Texto(e2.DimeValorCampo("SELECT COD_TERCERO+'|'+CAST(TOTAL_DIV AS VARCHAR) FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'")))
+            Assert.Equal("CL1|6.05", SL.__DB.__A_Texto(e2.DimeValorCampo("SELECT COD_TERCERO+'|'+CAST(TOTAL_DIV AS VARCHAR) FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'")))
             e2.Conexion.Close()
             Assert.NotEqual("", v("FECHA_EXP"))
             b.Empresa2(False)
@@ -74,20 +74,20 @@ Public Class BotonesVarios7Tests
     <Fact>
     Public Sub Terceros_EmailConElFormularioPropio()
         Using b As New Base027
-            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='HK2'")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION, EMAIL) VALUES ('HK2', 'Cliente HK2', 'A', 'hk2@hk2.es')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='CL2'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION, EMAIL) VALUES ('CL2', 'Cliente CL2', 'A', 'ventas@cliente2.es')")
             Parametros(b, {"ComandoNuevoEmail", "StrMail"})
-            Dim f = ListaTerceros(b, "HK2")
+            Dim f = ListaTerceros(b, "CL2")
             b.Dialogos.Acciones("frmEmail") = Sub(w)
                                                   Escribir(w, "TDe", "terceros@hk.es")
-                                                  Escribir(w, "TAsunto", "Saludo HK2")
+                                                  Escribir(w, "TAsunto", "Saludo al cliente")
                                                   Base027.Clic(Base027.Ctl(w, "BEnviar"))
                                               End Sub
             Dim antes = Correos()
             Base027.Clic(f.TSB_EnviarEmail)
             Dim eml = IO.File.ReadAllText(Correos().Except(antes).Single)
-            Assert.Contains("hk2@hk2.es", eml)
-            Assert.Contains("Saludo HK2", eml)
+            Assert.Contains("ventas@cliente2.es", eml)
+            Assert.Contains("Saludo al cliente", eml)
             Parametros(b, {"ComandoNuevoEmail", Nothing})
         End Using
     End Sub

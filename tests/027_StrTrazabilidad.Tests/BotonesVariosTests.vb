@@ -245,7 +245,7 @@ Public Class BotonesVariosTests
             Assert.True("7" = Texto(k, "TCodCentro"), String.Join(" / ", b.Dialogos.Vistos))
             ' The file classifier (FOpPesaje's Pesaje por clasificador): the folder "..." opens the
             ' folder chooser on the folder typed and takes the one accepted.
-            Dim carpeta = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "h33clasif")).FullName
+            Dim carpeta = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "clasificacion")).FullName
             Dim x = b.Mostrar(New StrTrazabilidad.XF_ClasificadorArchivos(Nothing))
             DirectCast(Base027.Ctl(x, "TRutaArchivos"), Control).Text = carpeta
             Dim titulo As String = ""

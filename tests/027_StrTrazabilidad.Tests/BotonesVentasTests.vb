@@ -9,32 +9,32 @@ Imports System.IO
 ''' </summary>
 Public Class BotonesVentasTests
 
-    ' Customer type H3C, customers H3A (centres 0, 1) and H3B, agent H3G, delivery man H3R, route
-    ' H3T, vehicle H3V; three orders: H3A centre 1 and centre 0 on the 3rd, H3B on the 4th, all of
-    ' agent H3G. Then FMain's Ventas › Albaranes › Lista.
+    ' Customer type W3C, customers W3A (centres 0, 1) and W3B, agent W3G, delivery man W3R, route
+    ' W3T, vehicle W3V; three orders: W3A centre 1 and centre 0 on the 3rd, W3B on the 4th, all of
+    ' agent W3G. Then FMain's Ventas › Albaranes › Lista.
     Private Shared Function Lista(b As Base027, ByRef pedidos() As String) As Form
-        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3C'")
-        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3C', 'Clientes H3', 'C')")
-        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'H3%'")
-        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H3A', 'Carnes H3A', 'H3C', 'A'), ('H3B', 'Carnes H3B', 'H3C', 'A')")
-        b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'H3%'")
-        b.Sql("INSERT INTO TB_CENTROS (COD_TIPO, COD_TERCERO, COD_CENTRO, NOMBRE) VALUES ('H3C', 'H3A', '0', 'Central'), ('H3C', 'H3A', '1', 'Tienda'), ('H3C', 'H3B', '0', 'Central')")
-        b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL LIKE 'H3%'")
-        b.Sql("INSERT INTO PERSONAL (Cod_Pesonal, COD_PERSONAL, Nombre, CH_AGENTE, CH_REPARTIDOR) VALUES ('H3G', 'H3G', 'Agente H3', 1, 0), ('H3R', 'H3R', 'Repartidor H3', 0, 1)")
-        b.Sql("DELETE FROM TB_RUTAS WHERE Cod_Ruta='H3T'")
-        b.Sql("INSERT INTO TB_RUTAS (Cod_Ruta, Descripcion) VALUES ('H3T', 'Ruta H3')")
-        b.Sql("DELETE FROM TB_VEHICULOS WHERE Matricula='H3V'")
-        b.Sql("INSERT INTO TB_VEHICULOS (Matricula, Descripcion) VALUES ('H3V', 'Camion H3')")
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W3C'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('W3C', 'Clientes W3', 'C')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO LIKE 'W3%'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('W3A', 'Carnes W3A', 'W3C', 'A'), ('W3B', 'Carnes W3B', 'W3C', 'A')")
+        b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO LIKE 'W3%'")
+        b.Sql("INSERT INTO TB_CENTROS (COD_TIPO, COD_TERCERO, COD_CENTRO, NOMBRE) VALUES ('W3C', 'W3A', '0', 'Central'), ('W3C', 'W3A', '1', 'Tienda'), ('W3C', 'W3B', '0', 'Central')")
+        b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL LIKE 'W3%'")
+        b.Sql("INSERT INTO PERSONAL (Cod_Pesonal, COD_PERSONAL, Nombre, CH_AGENTE, CH_REPARTIDOR) VALUES ('W3G', 'W3G', 'Agente W3', 1, 0), ('W3R', 'W3R', 'Repartidor W3', 0, 1)")
+        b.Sql("DELETE FROM TB_RUTAS WHERE Cod_Ruta='W3T'")
+        b.Sql("INSERT INTO TB_RUTAS (Cod_Ruta, Descripcion) VALUES ('W3T', 'Ruta W3')")
+        b.Sql("DELETE FROM TB_VEHICULOS WHERE Matricula='W3V'")
+        b.Sql("INSERT INTO TB_VEHICULOS (Matricula, Descripcion) VALUES ('W3V', 'Camion W3')")
         If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE TIPO='AV' AND SERIE='AA'") = "0" Then
             b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('AV', 'EMP1', '01', '9999', 'AA', 0)")
         End If
         Dim docs = b.ST.Core.Empresa.Docs
-        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO LIKE 'H3%')")
-        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO LIKE 'H3%'")
-        pedidos = {docs.AlbV.GrabarCabecera("V", "H3A", "1", #12/3/2026#, #12/3/2026#, "H3C"),
-                   docs.AlbV.GrabarCabecera("V", "H3A", "0", #12/3/2026#, #12/3/2026#, "H3C"),
-                   docs.AlbV.GrabarCabecera("V", "H3B", "0", #12/4/2026#, #12/4/2026#, "H3C")}
-        b.Sql("UPDATE " & docs.TablaAlbVCab & " SET AGENTE='H3G' WHERE COD_TERCERO LIKE 'H3%'")
+        b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO LIKE 'W3%')")
+        b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO LIKE 'W3%'")
+        pedidos = {docs.AlbV.GrabarCabecera("V", "W3A", "1", #12/3/2026#, #12/3/2026#, "W3C"),
+                   docs.AlbV.GrabarCabecera("V", "W3A", "0", #12/3/2026#, #12/3/2026#, "W3C"),
+                   docs.AlbV.GrabarCabecera("V", "W3B", "0", #12/4/2026#, #12/4/2026#, "W3C")}
+        b.Sql("UPDATE " & docs.TablaAlbVCab & " SET AGENTE='W3G' WHERE COD_TERCERO LIKE 'W3%'")
         Dim m = b.Mostrar(New LorvaRa.FMain)
         Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
         Return Base027.Abierto("FAlbVLista")
@@ -51,9 +51,9 @@ Public Class BotonesVentasTests
             Dim p() As String = Nothing
             Dim l = Lista(b, p)
             ' Tipo, Cliente, Centro (of that customer) and Agente picked; the delivery dates from the calendar.
-            ElegirEnLista(b, "H3C")
+            ElegirEnLista(b, "W3C")
             Base027.Clic(Base027.Ctl(l, "BTipo"))
-            ElegirEnLista(b, "H3A")
+            ElegirEnLista(b, "W3A")
             Base027.Clic(Base027.Ctl(l, "BCliente"))
             Dim centros As New List(Of String)
             b.Dialogos.Acciones("FGrDatos") = Sub(g)
@@ -63,15 +63,15 @@ Public Class BotonesVentasTests
                                                   Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
                                               End Sub
             Base027.Clic(Base027.Ctl(l, "BCentro"))
-            Elegir(b, "H3G")
+            Elegir(b, "W3G")
             Base027.Clic(Base027.Ctl(l, "BAgente"))
             Fecha(b, #12/3/2026#)
             Base027.Clic(Base027.Ctl(l, "BFEntregaIni"))
             Fecha(b, #12/3/2026#)
             Base027.Clic(Base027.Ctl(l, "BFEntregaFin"))
-            Assert.True("H3C|Clientes H3|H3A|0,1|1|H3G" = String.Join("|", Texto(l, "TTipo"), Texto(l, "LTipo"), Texto(l, "TCliente"), String.Join(",", centros), Texto(l, "TCentro"), Texto(l, "TAgente")), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W3C|Clientes W3|W3A|0,1|1|W3G" = String.Join("|", Texto(l, "TTipo"), Texto(l, "LTipo"), Texto(l, "TCliente"), String.Join(",", centros), Texto(l, "TCentro"), Texto(l, "TAgente")), String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal(Format(#12/3/2026#, "d") & "|" & Format(#12/3/2026#, "d"), Texto(l, "TFEntregaIni") & "|" & Texto(l, "TFEntregaFin"))
-            ' Rehacer lista: the one order the filter leaves; Lista › Rehacer lista without the centre: both of H3A.
+            ' Rehacer lista: the one order the filter leaves; Lista › Rehacer lista without the centre: both of W3A.
             Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
             Assert.Equal({p(0)}, Filas(l))
             DirectCast(Base027.Ctl(l, "TCentro"), Control).Text = ""
@@ -79,16 +79,16 @@ Public Class BotonesVentasTests
             Assert.Equal({p(0), p(1)}, Filas(l).OrderBy(Function(c) c).ToArray)
             ' The other representatives, the delivery man, the route and the other dates.
             For Each bt In {"BAgente2", "BAgente3", "BComercialInt"}
-                Elegir(b, "H3G")
+                Elegir(b, "W3G")
                 Base027.Clic(Base027.Ctl(l, bt))
             Next
-            Elegir(b, "H3R")
+            Elegir(b, "W3R")
             Base027.Clic(Base027.Ctl(l, "BRepart"))
-            ElegirEnLista(b, "H3T")
+            ElegirEnLista(b, "W3T")
             Base027.Clic(Base027.Ctl(l, "BRutas"))
-            Assert.Equal("H3G|H3G|H3G|H3R|H3T", String.Join("|", {"TAgente2", "TAgente3", "TComercialInt", "TRepart", "TRutas"}.Select(Function(t) Texto(l, t))))
-            ' The list filters on them: only H3A's order of centre 0 has them.
-            b.Sql("UPDATE " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " SET AGENTE2='H3G', AGENTE3='H3G', COMERCIAL_INT='H3G', REPARTIDOR='H3R', COD_RUTA='H3T' WHERE COD_PEDIDO='" & p(1) & "'")
+            Assert.Equal("W3G|W3G|W3G|W3R|W3T", String.Join("|", {"TAgente2", "TAgente3", "TComercialInt", "TRepart", "TRutas"}.Select(Function(t) Texto(l, t))))
+            ' The list filters on them: only W3A's order of centre 0 has them.
+            b.Sql("UPDATE " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " SET AGENTE2='W3G', AGENTE3='W3G', COMERCIAL_INT='W3G', REPARTIDOR='W3R', COD_RUTA='W3T' WHERE COD_PEDIDO='" & p(1) & "'")
             Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
             Assert.Equal({p(1)}, Filas(l))
             Dim fechas = {"FPedidoIni", "FPedidoFin", "FCierreIni", "FCierreFin", "FConformacionIni", "FConformacionFin", "FExportacionIni", "FExportacionFin"}
@@ -106,7 +106,7 @@ Public Class BotonesVentasTests
         Using b As New Base027
             Dim p() As String = Nothing
             Dim l = Lista(b, p)
-            DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "H3A"
+            DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "W3A"
             DirectCast(Base027.Ctl(l, "TCentro"), Control).Text = "1"
             Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
             Dim v = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV
@@ -150,9 +150,9 @@ Public Class BotonesVentasTests
             Dim a = Base027.Abierto("FAlbVAgruparEnFra")
             ElegirEnLista(b, "EUR")
             Base027.Clic(Base027.Ctl(a, "BDivisa"))
-            Elegir(b, "H3G")
+            Elegir(b, "W3G")
             Base027.Clic(Base027.Ctl(a, "BAgente"))
-            Assert.True("EUR|H3G" = Texto(a, "TDivisa") & "|" & Texto(a, "TAgente"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("EUR|W3G" = Texto(a, "TDivisa") & "|" & Texto(a, "TAgente"), String.Join(" / ", b.Dialogos.Vistos))
             a.Close()
             ' Ventas › Lista de artículos a preparar: the planned closing and making dates.
             Base027.Clic(Base027.Ctl(m, "VentasListaDeArticulosAPrepararMenuItem"))
@@ -179,12 +179,12 @@ Public Class BotonesVentasTests
         Using b As New Base027
             Dim p() As String = Nothing
             Dim l = Lista(b, p)
-            b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa='H3P'")
-            b.Sql("INSERT INTO TB_TARIFAS (Empresa, Tarifa, Descripcion, CH_ACTIVA) VALUES ('EMP1', 'H3P', 'Tarifa H3', 1)")
-            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='H3X'")
-            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_VENTAS) VALUES ('H3X', 'Lomo H3', 1)")
-            Assert.NotEqual(0, b.ST.Core.Empresa.Docs.AlbV.GrabarLinea(p(0), #12/3/2026#, "H3X", "H3A", "1", "H3C", "", 1, 5.0, 4.0, 1, 5.0))
-            DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "H3A"
+            b.Sql("DELETE FROM TB_TARIFAS WHERE Tarifa='W3P'")
+            b.Sql("INSERT INTO TB_TARIFAS (Empresa, Tarifa, Descripcion, CH_ACTIVA) VALUES ('EMP1', 'W3P', 'Tarifa W3', 1)")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W3X'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_VENTAS) VALUES ('W3X', 'Lomo W3', 1)")
+            Assert.NotEqual(0, b.ST.Core.Empresa.Docs.AlbV.GrabarLinea(p(0), #12/3/2026#, "W3X", "W3A", "1", "W3C", "", 1, 5.0, 4.0, 1, 5.0))
+            DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "W3A"
             DirectCast(Base027.Ctl(l, "TCentro"), Control).Text = "1"
             Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
             Dim v = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV
@@ -193,13 +193,13 @@ Public Class BotonesVentasTests
             Base027.Clic(Base027.Ctl(l, "TS_Editar"))
             Dim e = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
             ' The vehicle and the tariff picked from their masters, saved with the order.
-            ElegirEnLista(b, "H3V")
+            ElegirEnLista(b, "W3V")
             Base027.Clic(Base027.Ctl(e, "BVehiculo"))
-            ElegirEnLista(b, "H3P")
+            ElegirEnLista(b, "W3P")
             Base027.Clic(Base027.Ctl(e, "BTarifa"))
-            Assert.Equal("H3V|H3P", Texto(e, "TVehiculo") & "|" & Texto(e, "TTarifa"))
+            Assert.Equal("W3V|W3P", Texto(e, "TVehiculo") & "|" & Texto(e, "TTarifa"))
             Base027.Llamar(e, "TSB_Grabar_Click", Base027.Ctl(e, "TSB_Grabar"), EventArgs.Empty)
-            Assert.True("H3V|H3P" = b.Valor("SELECT VEHICULO || '|' || Tarifa FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & p(0) & "'"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("W3V|W3P" = b.Valor("SELECT VEHICULO || '|' || Tarifa FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & p(0) & "'"), String.Join(" / ", b.Dialogos.Vistos))
             If Not e.IsDisposed Then e.Close()
             ' Ventas › Envases: the types' Cerrar closes the screen.
             Base027.Clic(Base027.Ctl(l.MdiParent, "VentasEnvasesMenuItem"))

@@ -18,7 +18,7 @@ Public Class DashboardTests
     <Fact>
     Public Sub OpcionUno_AbreLaListaYElTableroMuestraLasFilasDeSuOrigen()
         Using b As New Base027
-            Dim ruta = Path.Combine(Path.GetTempPath, "z016-terceros.xml")
+            Dim ruta = Path.Combine(Path.GetTempPath, "dashboard-terceros.xml")
             Call <Dashboard>
                      <DataSources>
                          <SqlDataSource ComponentName="ds">

@@ -1,6 +1,3 @@
-Imports System.Windows.Forms
-Imports Xunit
-
 ' What the cattle classification screen (FMatVClasificacion) does with the events its designer
 ' names: the net after the chilling shrink, the internal grade and price of the classification
 ' prices, the lump sum, the animal's age, the lot's counters, the moves between animals and fields.

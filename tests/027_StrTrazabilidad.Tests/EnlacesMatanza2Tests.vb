@@ -1,6 +1,3 @@
-Imports System.Windows.Forms
-Imports Xunit
-
 ' Cattle forms: the animal's article and country of birth on its card (FMatVPartidaLinea),
 ' the lots list's preview and chosen listing (FMatVPartidas), opened as the lot screens open them.
 Public Class EnlacesMatanza2Tests

@@ -1,6 +1,4 @@
-Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.Grid
-Imports Xunit
 
 ' Cattle slaughter, FrmOperaciones and the pallet's gross weight: their handlers, through the
 ' screens' callers (the Matanza_Vacuno module stays off).

@@ -1,4 +1,3 @@
-Imports Xunit
 ''' <summary>
 ''' Ventas › Albaranes › Lista de albaranes › Selección › Exportar a otra conexión (FAlbVExportar):
 ''' a delivery note and its lines copied to a second company database (Empresa2, made from the

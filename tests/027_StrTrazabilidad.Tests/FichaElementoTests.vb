@@ -11,26 +11,26 @@ Public Class FichaElementoTests
     Private Const IdOrigen As String = "2612159330001"
     Private Const IdElem As String = "2612159330002"
 
-    ' Articles, a family and a customer to pick; the element IdElem (3 units of H3E1, made from
+    ' Articles, a family and a customer to pick; the element IdElem (3 units of W3E1, made from
     ' IdOrigen by transformation T-33, from line 2 of slaughter lot 93301).
     Private Shared Sub Datos(b As Base027)
-        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('H3E1','H3E2')")
-        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('H3E1','Lomo H3'),('H3E2','Paleta H3')")
-        b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo='H3F'")
-        b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('H3F','Familia H3')")
-        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H3K'")
-        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('H3K','Clientes H3','C')")
-        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H3CE'")
-        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H3CE','Cliente H3','H3K','A')")
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('W3E1','W3E2')")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W3E1','Lomo W3'),('W3E2','Paleta W3')")
+        b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo='W3F'")
+        b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('W3F','Familia W3')")
+        b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W3K'")
+        b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('W3K','Clientes W3','C')")
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W3CE'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('W3CE','Cliente W3','W3K','A')")
         b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('" & IdOrigen & "','" & IdElem & "')")
         b.Sql("DELETE FROM ELEM_PROC WHERE ID='" & IdElem & "'")
-        b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, NUM_BULTOS, PESO_BRUTO, TARA, COD_CORTO, FAMILIA, TipoRegistro) VALUES ('" & IdOrigen & "','H3E1',2,20.5,0.5,'9331','CERDO','Recepcion')")
+        b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, NUM_BULTOS, PESO_BRUTO, TARA, COD_CORTO, FAMILIA, TipoRegistro) VALUES ('" & IdOrigen & "','W3E1',2,20.5,0.5,'9331','CERDO','Recepcion')")
         b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, NUM_BULTOS, PESO_BRUTO, TARA, COD_CORTO, FAMILIA, TipoRegistro, Origen, OrigenDetalle, ID_INICIAL, MatVId, MatVLinea) " &
-              "VALUES ('" & IdElem & "','H3E1',3,12.5,0.5,'9332','CERDO','Recepcion','Transformacion','T-33','" & IdOrigen & "','93301','2')")
+              "VALUES ('" & IdElem & "','W3E1',3,12.5,0.5,'9332','CERDO','Recepcion','Transformacion','T-33','" & IdOrigen & "','93301','2')")
         b.Sql("DELETE FROM MV_Partidas WHERE Id=93301")
-        b.Sql("INSERT INTO MV_Partidas (Id, Fecha, Guia) VALUES (93301, '2026-12-15', 'G-H33')")
+        b.Sql("INSERT INTO MV_Partidas (Id, Fecha, Guia) VALUES (93301, '2026-12-15', 'G-W33')")
         b.Sql("DELETE FROM MV_PartidasLin WHERE Id=93301")
-        b.Sql("INSERT INTO MV_PartidasLin (Id, Linea, Crotal, CodArticulo) VALUES (93301, 2, 'ES93302', 'H3E1')")
+        b.Sql("INSERT INTO MV_PartidasLin (Id, Linea, Crotal, CodArticulo) VALUES (93301, 2, 'ES93302', 'W3E1')")
     End Sub
 
     ' The element list (all elements, as INICIAR:LISTA_ELEMENTOS opens it) with editing allowed
@@ -69,14 +69,14 @@ Public Class FichaElementoTests
                           Ctrl(f, "TUds").Text = "5"
                           Ctrl(f, "TCodArticulo").Text = ""
                           b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                                  Ctrl(s, "TFiltro").Text = "H3E2"
+                                                                  Ctrl(s, "TFiltro").Text = "W3E2"
                                                                   Base027.Llamar(s, "Aceptar")
                                                                   s.DialogResult = DialogResult.OK
                                                               End Sub
                           Base027.Clic(Base027.Ctl(f, "BCodArticulo"))
                           b.Dialogos.Acciones("FGridLista") = Sub(g)
                                                                   Dim v = DirectCast(Base027.Ctl(g, "_StrGrid"), DorraLor.XtraGridManager).GridV
-                                                                  Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = "H3F")
+                                                                  Dim fila = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(0).ToString = "W3F")
                                                                   v.ClearSelection()
                                                                   v.FocusedRowHandle = fila
                                                                   v.SelectRow(fila)
@@ -85,7 +85,7 @@ Public Class FichaElementoTests
                           Base027.Clic(Base027.Ctl(f, "BFamilia"))
                           b.Dialogos.Acciones("FGrDatos") = Sub(g)
                                                                 Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
-                                                                lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "H3CE").Selected = True
+                                                                lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "W3CE").Selected = True
                                                                 Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
                                                             End Sub
                           Base027.Clic(Base027.Ctl(f, "BCliente"))
@@ -93,10 +93,10 @@ Public Class FichaElementoTests
                           Base027.Clic(Base027.Ctl(f, "BAceptar"))
                           vistos.Add(f.DialogResult.ToString)
                       End Sub)
-            Assert.True({IdElem & "|H3E1|CERDO|3|" & IdOrigen & "|Recepcion", "ELEM_RECEPCION", "H3E2|Paleta H3|H3F|H3CE", "OK"}.SequenceEqual(vistos),
+            Assert.True({IdElem & "|W3E1|CERDO|3|" & IdOrigen & "|Recepcion", "ELEM_RECEPCION", "W3E2|Paleta W3|W3F|W3CE", "OK"}.SequenceEqual(vistos),
                         String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             ' Only what changed is written; the weights stay as they were.
-            Assert.Equal("H3E2|H3F|5|H3CE|12.5", b.Valor("SELECT COD_ARTICULO || '|' || FAMILIA || '|' || NUM_BULTOS || '|' || COD_CLIENTE || '|' || PESO_BRUTO FROM ELEM_RECEPCION WHERE ID='" & IdElem & "'"))
+            Assert.Equal("W3E2|W3F|5|W3CE|12.5", b.Valor("SELECT COD_ARTICULO || '|' || FAMILIA || '|' || NUM_BULTOS || '|' || COD_CLIENTE || '|' || PESO_BRUTO FROM ELEM_RECEPCION WHERE ID='" & IdElem & "'"))
         End Using
     End Sub
 
@@ -146,7 +146,7 @@ Public Class FichaElementoTests
                           Base027.Clic(Base027.Ctl(f, "BDatosProcesados"))
                           f.Close()
                       End Sub)
-            Assert.True({"True", IdOrigen & "|2", "93301|G-H33", "93301|2|ES93302", IdElem, IdElem, IdElem}.SequenceEqual(vistos),
+            Assert.True({"True", IdOrigen & "|2", "93301|G-W33", "93301|2|ES93302", IdElem, IdElem, IdElem}.SequenceEqual(vistos),
                         String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Id copiado"))
             Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM ELEM_PROC WHERE ID='" & IdElem & "'"))

@@ -1,4 +1,3 @@
-Imports Xunit
 ''' <summary>
 ''' The user's record sheet (UT_Fichas/UT_FichasLin, parameter FichaUsuario) in the main window:
 ''' the session builds it as the company starts, FMain shows it on its first activation and a

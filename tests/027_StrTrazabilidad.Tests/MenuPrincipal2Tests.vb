@@ -11,11 +11,11 @@ Public Class MenuPrincipal2Tests
         Using b As New Base027
             Dim html = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Html", "LorvaRa")
             IO.Directory.CreateDirectory(html)
-            IO.File.WriteAllText(IO.Path.Combine(html, "Ayuda H39.html"), "<html></html>")
-            b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='H39U'")
-            b.Sql("DELETE FROM TB_POSICIONES WHERE UBICACION='H39U'")
-            b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre, CH_Por_Posiciones) VALUES ('H39U', 'Cámara H39', 1)")
-            b.Sql("INSERT INTO TB_POSICIONES (UBICACION, POSICION) VALUES ('H39U', 'H39-P1')")
+            IO.File.WriteAllText(IO.Path.Combine(html, "Ayuda general.html"), "<html></html>")
+            b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='W39U'")
+            b.Sql("DELETE FROM TB_POSICIONES WHERE UBICACION='W39U'")
+            b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre, CH_Por_Posiciones) VALUES ('W39U', 'Cámara W39', 1)")
+            b.Sql("INSERT INTO TB_POSICIONES (UBICACION, POSICION) VALUES ('W39U', 'W39-P1')")
             Parametros(b, {"NoUsarScic", "1"})
             Dim nexus = A3(b)
             Try
@@ -37,17 +37,17 @@ Public Class MenuPrincipal2Tests
                 Assert.True(abre("NuevoAlbaránToolStripMenuItem", "FAlbVEditar"))
                 ' Generar HTML: the pages of Html\LorvaRa as items.
                 Base027.Clic(Base027.Ctl(m, "GenerarHtmlMenuItem"))
-                Assert.Equal({"Ayuda H39"}, DirectCast(Base027.Ctl(m, "GenerarHtmlMenuItem"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).Select(Function(x) x.Text))
+                Assert.Equal({"Ayuda general"}, DirectCast(Base027.Ctl(m, "GenerarHtmlMenuItem"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).Select(Function(x) x.Text))
                 ' Posiciones: the positions of the location chosen.
                 Dim posiciones = ""
-                ElegirEnLista(b, "H39U")
+                ElegirEnLista(b, "W39U")
                 b.Dialogos.Acciones("FGrDatos") = Sub(g)
                                                       posiciones = String.Join(",", DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(1).Text))
                                                       g.Close()
                                                   End Sub
                 Base027.Clic(Base027.Ctl(m, "AmacenPosicionesMenuItem"))
                 Base027.Pausa()
-                Assert.Equal("H39-P1", posiciones)
+                Assert.Equal("W39-P1", posiciones)
                 ' DC de cuentas bancarias: entidad, oficina and cuenta asked in turn.
                 Dim datos As New Queue(Of String)({"2100", "0418", "0200051332"})
                 Dim pedir As Action(Of Form) = Nothing
@@ -63,14 +63,14 @@ Public Class MenuPrincipal2Tests
                 b.Dialogos.Acciones("FImportarPegado") = Sub(w)
                                                              Dim p = DirectCast(w, PelvoTra.FImportarPegado)
                                                              p.TDatos.Text = "Fecha" & vbTab & "Cuenta" & vbTab & "Debe" & vbTab & "Haber" & vbTab & "Concepto" & vbCrLf &
-                                                                 "2026-12-01" & vbTab & "472" & vbTab & "10" & vbTab & "0" & vbTab & "H39" & vbCrLf &
-                                                                 "2026-12-01" & vbTab & "4700" & vbTab & "0" & vbTab & "10" & vbTab & "H39"
+                                                                 "2026-12-01" & vbTab & "472" & vbTab & "10" & vbTab & "0" & vbTab & "W39" & vbCrLf &
+                                                                 "2026-12-01" & vbTab & "4700" & vbTab & "0" & vbTab & "10" & vbTab & "W39"
                                                              p.Importar()
                                                              p.Close()
                                                          End Sub
                 Base027.Clic(Base027.Ctl(m, "AsientosDesdeExcelMenuItem"))
                 Base027.Pausa()
-                Assert.Equal("472,4700", SL.__DB.__A_Texto(nexus.DimeValorCampo("SELECT GROUP_CONCAT(CUENTA) FROM (SELECT CUENTA FROM ASIENTOS WHERE CONCEPTO='H39' ORDER BY LINEA)")))
+                Assert.Equal("472,4700", SL.__DB.__A_Texto(nexus.DimeValorCampo("SELECT GROUP_CONCAT(CUENTA) FROM (SELECT CUENTA FROM ASIENTOS WHERE CONCEPTO='W39' ORDER BY LINEA)")))
                 ' Mostrar barra de herramientas: the check hides and shows the toolbar.
                 Dim barra = DirectCast(Base027.Ctl(m, "TS_Barra"), Control)
                 Dim check = DirectCast(Base027.Ctl(m, "MostrarBarraHerramientasMenu"), ToolStripMenuItem)

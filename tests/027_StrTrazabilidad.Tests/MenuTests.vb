@@ -321,13 +321,13 @@ Public Class MenuTests
     <Fact>
     Public Sub Informes_ListadosReportsDashboardYEmail()
         Using b As New Base027
-            b.Sql("DELETE FROM D_Listados WHERE Codigo IN ('H39L1','H39L2')")
-            b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, ISql, Orden) VALUES ('H39L1', 'Terceros H39', 'StrTrazabilidad', 'SELECT COD_TERCERO, NOMBRE FROM TB_TERCEROS', 1)")
-            b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, ISql, Orden) VALUES ('H39L2', 'Albaranes H39', 'AlbV', 'SELECT 1', 1)")
+            b.Sql("DELETE FROM D_Listados WHERE Codigo IN ('W39L1','W39L2')")
+            b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, ISql, Orden) VALUES ('W39L1', 'Terceros W39', 'StrTrazabilidad', 'SELECT COD_TERCERO, NOMBRE FROM TB_TERCEROS', 1)")
+            b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, ISql, Orden) VALUES ('W39L2', 'Albaranes W39', 'AlbV', 'SELECT 1', 1)")
             Assert.True(DrameZa.ControlImpresion.ComprobarEstructura(b.ST.Core.dbE))
-            b.Sql("DELETE FROM ZI_INFORMES WHERE INFORME IN ('H39R1','H39R2')")
-            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO) VALUES ('H39R1', 'Resumen', 'StrTrazabilidad')")
-            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO) VALUES ('H39R2', 'Pedido', 'Compras')")
+            b.Sql("DELETE FROM ZI_INFORMES WHERE INFORME IN ('W39R1','W39R2')")
+            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO) VALUES ('W39R1', 'Resumen', 'StrTrazabilidad')")
+            b.Sql("INSERT INTO ZI_INFORMES (INFORME, NOMBRE, CAPITULO) VALUES ('W39R2', 'Pedido', 'Compras')")
             Dim f = b.Mostrar(New LorvaRa.FMain)
             ' Listados y tablas: filled with the listings of type StrTrazabilidad when Informes opens, once each time.
             For i = 1 To 2
@@ -336,10 +336,10 @@ Public Class MenuTests
                 f.InformesMenuItem.HideDropDown()
             Next
             Dim textos = f.InformesListadosMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text).ToList
-            Assert.Equal({"H39L1: Terceros H39"}, textos.Where(Function(t) t.StartsWith("H39")))
-            Base027.Clic(f.InformesListadosMenuItem.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text.StartsWith("H39L1")))
+            Assert.Equal({"W39L1: Terceros W39"}, textos.Where(Function(t) t.StartsWith("W39")))
+            Base027.Clic(f.InformesListadosMenuItem.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text.StartsWith("W39L1")))
             Dim l = Base027.Abierto("FGridLista")
-            Assert.Equal("Terceros H39", l.Text)
+            Assert.Equal("Terceros W39", l.Text)
             l.Close()
             ' Reports: the report chooser shows the reports of chapter StrTrazabilidad.
             Dim vistos As New List(Of String)
@@ -350,8 +350,8 @@ Public Class MenuTests
                                                             s.DialogResult = DialogResult.Cancel
                                                         End Sub
             Base027.Clic(f.InformesReportsMenuItem)
-            Assert.Contains("H39R1", vistos)
-            Assert.DoesNotContain("H39R2", vistos)
+            Assert.Contains("W39R1", vistos)
+            Assert.DoesNotContain("W39R2", vistos)
             ' Dashboard: the list of the dashboards the user may open.
             Base027.Clic(f.InformesDashboardMenuItem)
             Application.OpenForms.OfType(Of ZalsaNia.FMain).Single.Close()

@@ -8,8 +8,8 @@ Public Class Operaciones2Tests
     <Fact>
     Public Sub Operaciones_BotonesYOpciones()
         Using b As New Base027
-            b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL IN ('H39O1','H39O2')")
-            For Each c In {"H39O1", "H39O2"}
+            b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL IN ('W39O1','W39O2')")
+            For Each c In {"W39O1", "W39O2"}
                 b.Sql("INSERT INTO PERSONAL (Cod_Pesonal, COD_PERSONAL, Nombre, CH_DESHUESADOR) VALUES ('" & c.Substring(3) & "', '" & c & "', 'Operario " & c & "', 1)")
             Next
             Dim op = b.Mostrar(New StrTrazabilidad.FrmOperaciones(b.ST.Core))
@@ -28,15 +28,15 @@ Public Class Operaciones2Tests
             Next
             ' Grupo operarios: two operators picked.
             b.Dialogos.Acciones("FSeleccion") = Sub(s)
-                                                    DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "H39O"
+                                                    DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "W39O"
                                                     DirectCast(Base027.Ctl(s, "Grid"), DataGridView).SelectAll()
                                                     Base027.Llamar(s, "Aceptar")
                                                     s.DialogResult = DialogResult.OK
                                                 End Sub
             Base027.Clic(Base027.Ctl(op, "BGrupoOperarios"))
             Base027.Pausa()
-            Assert.Equal({"H39O1", "H39O2"}, b.ST.Core.Empresa.Produccion.Productividad.Operarios.OrderBy(Function(x) x))
-            Assert.Equal("-H39O1-H39O2", Texto(op, "LGrupoOperarios"))
+            Assert.Equal({"W39O1", "W39O2"}, b.ST.Core.Empresa.Produccion.Productividad.Operarios.OrderBy(Function(x) x))
+            Assert.Equal("-W39O1-W39O2", Texto(op, "LGrupoOperarios"))
             b.ST.Core.Empresa.Produccion.Productividad.Operarios = Nothing
             ' Opciones: each Despiece check shows or hides its panel or button.
             Dim o = DirectCast(op, StrTrazabilidad.FrmOperaciones)
@@ -65,40 +65,40 @@ Public Class Operaciones2Tests
         Using b As New Base027
             b.Empresa2()
             Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
-            e2.EjecutarSql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE) VALUES ('H4MR', 'Lomo remoto')", False)
-            e2.EjecutarSql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, SIGES_CDSERIE, SIGES_CDNUMERO, COD_TERCERO, NOMBRE_TERCERO, FECHA_ENTREGA, FECHA_CIERRE, TOTAL_UDS, TOTAL_KGS) VALUES ('H4MV1', 'V', '1', 'H4MC', 'Delegacion 1', GETDATE(), GETDATE(), 2, 20.5)", False)
-            e2.EjecutarSql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, CONCEPTO, DESCRIPCION, UD_REAL, KG_REAL, Precio) VALUES ('H4MV1', 1, 'H4MR', 'Lomo', 'Lomo remoto', 2, 20.5, 3)", False)
-            e2.EjecutarSql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, COD_PEDIDO_VENTA, LIN_PEDIDO, Cantidad, LoteOrigen, COD_UBICACION) VALUES ('H4ME1', 'H4MR', 'H4MV1', 1, 20.5, 'L4M', 'EXP')", False)
+            e2.EjecutarSql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE) VALUES ('W4MR', 'Lomo remoto')", False)
+            e2.EjecutarSql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, SIGES_CDSERIE, SIGES_CDNUMERO, COD_TERCERO, NOMBRE_TERCERO, FECHA_ENTREGA, FECHA_CIERRE, TOTAL_UDS, TOTAL_KGS) VALUES ('W4MV1', 'V', '1', 'W4MC', 'Delegacion 1', GETDATE(), GETDATE(), 2, 20.5)", False)
+            e2.EjecutarSql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, CONCEPTO, DESCRIPCION, UD_REAL, KG_REAL, Precio) VALUES ('W4MV1', 1, 'W4MR', 'Lomo', 'Lomo remoto', 2, 20.5, 3)", False)
+            e2.EjecutarSql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, COD_PEDIDO_VENTA, LIN_PEDIDO, Cantidad, LoteOrigen, COD_UBICACION) VALUES ('W4ME1', 'W4MR', 'W4MV1', 1, 20.5, 'L4M', 'EXP')", False)
             e2.Conexion.Close()
-            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='H4P'")
-            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('H4P', 'Delegaciones', 'P', 'H4')")
-            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='H4MP'")
-            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('H4MP', 'Delegacion 2', 'H4P', 'A')")
-            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='H4ML'")
-            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE, TIPO_PRECIO) VALUES ('H4ML', 'Lomo', 0)")
-            b.Sql("DELETE FROM UT_CodigosAlternativos WHERE CodigoOrigen='H4ML'")
-            b.Sql("INSERT INTO UT_CodigosAlternativos (Maestro, Tipo, CodigoOrigen, CodigoAlternativo) VALUES ('Articulos', 'EMP2', 'H4ML', 'H4MR')")
-            b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC' AND Serie='H4'")
-            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'H4', 'EMP1', '01', '9999', 0, 0, 1)")
-            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='H4ME1'")
-            Parametros(b, {"CodPro_EMP2", "H4MP"}, {"TipoPro_EMP2", "H4P"}, {"Cliente_EMP2", "H4MC"}, {"UbicacionMP", "H4U"})
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W4P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('W4P', 'Delegaciones', 'P', 'W4')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W4MP'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('W4MP', 'Delegacion 2', 'W4P', 'A')")
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='W4ML'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE, TIPO_PRECIO) VALUES ('W4ML', 'Lomo', 0)")
+            b.Sql("DELETE FROM UT_CodigosAlternativos WHERE CodigoOrigen='W4ML'")
+            b.Sql("INSERT INTO UT_CodigosAlternativos (Maestro, Tipo, CodigoOrigen, CodigoAlternativo) VALUES ('Articulos', 'EMP2', 'W4ML', 'W4MR')")
+            b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC' AND Serie='W4'")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'W4', 'EMP1', '01', '9999', 0, 0, 1)")
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='W4ME1'")
+            Parametros(b, {"CodPro_EMP2", "W4MP"}, {"TipoPro_EMP2", "W4P"}, {"Cliente_EMP2", "W4MC"}, {"UbicacionMP", "W4U"})
             Dim op = b.Mostrar(New StrTrazabilidad.FrmOperaciones(b.ST.Core))
             b.Dialogos.Acciones("FEmpresaSeleccionar") = Sub(d)
                                                              CerradorDialogos.Todos(d).OfType(Of ListView).First.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "EMP2").Selected = True
                                                              Base027.Clic(d.AcceptButton)
                                                          End Sub
-            ElegirEnLista(b, "H4MV1")
-            ' Yes to "¿Está seguro de que desea importar el albarán H4MV1?".
+            ElegirEnLista(b, "W4MV1")
+            ' Yes to "¿Está seguro de que desea importar el albarán W4MV1?".
             b.Dialogos.Respuesta = DialogResult.Yes
             Base027.Clic(Base027.Ctl(op, "BRecExpedicionDeOtraDelegacion"))
             Base027.Pausa()
             op.Close()
             Parametros(b, {"CodPro_EMP2", Nothing}, {"TipoPro_EMP2", Nothing}, {"Cliente_EMP2", Nothing}, {"UbicacionMP", Nothing})
             b.Empresa2(False)
-            Dim cod = b.Valor("SELECT COD_PEDIDO FROM TB_ALBC_CAB WHERE COD_TERCERO='H4MP' AND TIPO_TERCERO='H4P'")
+            Dim cod = b.Valor("SELECT COD_PEDIDO FROM TB_ALBC_CAB WHERE COD_TERCERO='W4MP' AND TIPO_TERCERO='W4P'")
             Assert.True(cod <> "", String.Join(" / ", b.Dialogos.Vistos))
-            Assert.Equal("H4ML 20.5", b.Valor("SELECT COD_ARTICULO FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'") & " " & Val(b.Valor("SELECT KG_REAL FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'")))
-            Assert.Equal(cod & " H4U Recepcion H4MP H4ML", b.Valor("SELECT CodPedidoCompra+' '+COD_UBICACION+' '+ORIGEN+' '+PROVEEDOR+' '+COD_ARTICULO FROM ELEM_RECEPCION WHERE ID='H4ME1' AND COD_PEDIDO_VENTA IS NULL"))
+            Assert.Equal("W4ML 20.5", b.Valor("SELECT COD_ARTICULO FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'") & " " & Val(b.Valor("SELECT KG_REAL FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'")))
+            Assert.Equal(cod & " W4U Recepcion W4MP W4ML", b.Valor("SELECT CodPedidoCompra+' '+COD_UBICACION+' '+ORIGEN+' '+PROVEEDOR+' '+COD_ARTICULO FROM ELEM_RECEPCION WHERE ID='W4ME1' AND COD_PEDIDO_VENTA IS NULL"))
         End Using
     End Sub
 

@@ -1,6 +1,3 @@
-Imports System.Windows.Forms
-Imports Xunit
-
 ' Cattle slaughter: the buttons and menu items of the classification, the animal's card and
 ' the romaneo.
 Public Class VacunoMenusTests

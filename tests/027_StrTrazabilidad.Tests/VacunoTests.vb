@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.Windows.Forms
-Imports Xunit
 
 ' Cattle slaughter: a lot starts its slaughter from the lots list, one carcass is
 ' classified and weighed on workstation 001's TCP scale and shows in the romaneo; the breeds'

@@ -12,9 +12,9 @@ Public Class Botones2Tests
             b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, SERIE_ALBARAN) VALUES ('CLI', 'Clientes', 'A')")
             b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='C1'")
             b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('C1', 'Carnes Uno', 'CLI', 'A')")
-            b.Sql("DELETE FROM TB_FPAGO WHERE FORMA_PAGO LIKE 'H34C%'")
-            b.Sql("INSERT INTO TB_FPAGO (FORMA_PAGO, DESCRIPCION) VALUES ('H34C30', 'Recibo a 30 días')")
-            b.Sql("INSERT INTO TB_FPAGO (FORMA_PAGO, DESCRIPCION) VALUES ('H34C60', 'Recibo a 60 días')")
+            b.Sql("DELETE FROM TB_FPAGO WHERE FORMA_PAGO LIKE 'W34C%'")
+            b.Sql("INSERT INTO TB_FPAGO (FORMA_PAGO, DESCRIPCION) VALUES ('W34C30', 'Recibo a 30 días')")
+            b.Sql("INSERT INTO TB_FPAGO (FORMA_PAGO, DESCRIPCION) VALUES ('W34C60', 'Recibo a 60 días')")
             Dim f = b.Mostrar(New FAlbVEditar(b.Core) With {._CodigoPedido = "", ._CodTercero = "C1", ._CodCentro = "", ._TipoTercero = "CLI", ._EsPedido = False, ._EsAlbaranDirecto = True})
             ' The user filters the list on "60 días" and accepts.
             Dim titulo = ""
@@ -30,7 +30,7 @@ Public Class Botones2Tests
                 Base.Pausa(100)
             Loop
             Assert.Equal("Seleccione forma de pago", titulo)
-            Assert.Equal("H34C60", Texto(f, "TFPago"))
+            Assert.Equal("W34C60", Texto(f, "TFPago"))
         End Using
     End Sub
 
@@ -38,28 +38,28 @@ Public Class Botones2Tests
     Public Sub MercanciaColgada_ElBotonIDsPasaCadaIdDeLaListaConElPesoDeSuRecepcion()
         Using b As New Base
             Dim tabla = b.Core.Empresa.ProduccionElementos.Tabla
-            b.Sql("DELETE FROM " & tabla & " WHERE ID IN ('H34C00001','H34C00009')")
-            b.Sql("INSERT INTO " & tabla & " (ID, COD_ARTICULO, PESO_BRUTO, TARA) VALUES ('H34C00001', 'A1', 100, 10)")
+            b.Sql("DELETE FROM " & tabla & " WHERE ID IN ('W34C00001','W34C00009')")
+            b.Sql("INSERT INTO " & tabla & " (ID, COD_ARTICULO, PESO_BRUTO, TARA) VALUES ('W34C00001', 'A1', 100, 10)")
             Dim f = b.Mostrar(New FrmOpMercanciaColgada(b.Core, False, ""))
             ' "Tomar el peso de la recepción" is on: the IDs button is shown.
             Assert.True(DirectCast(Base.Ctl(f, "BIds"), Control).Visible)
             ' The user scans a known ID and an unknown one into the list and accepts.
             b.Dialogos.Acciones("FrmOpIds") = Sub(w)
                                                   Dim lista = DirectCast(Base.Ctl(w, "Lista"), ListBox)
-                                                  lista.Items.Add("H34C00001")
-                                                  lista.Items.Add("H34C00009")
+                                                  lista.Items.Add("W34C00001")
+                                                  lista.Items.Add("W34C00009")
                                                   Base.Llamar(w, "PulsarAceptar")
                                               End Sub
             Base.Clic(Base.Ctl(f, "BIds"))
             Dim fin = Now.AddSeconds(10)
-            Do While Not b.Dialogos.Vistos.Any(Function(v) v.Contains("H34C00009")) AndAlso Now < fin
+            Do While Not b.Dialogos.Vistos.Any(Function(v) v.Contains("W34C00009")) AndAlso Now < fin
                 Base.Pausa(100)
             Loop
             ' The known one reached the visor with its reception net (100 - 10) and was taken to saving,
             ' which asks for the order; the unknown one is reported.
             Dim visor = DirectCast(Base.Ctl(f, "Visor1"), StrVisor)
             Assert.Equal(90D, CDec(visor.Logistica.PesoNeto))
-            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Id no encontrado") AndAlso v.Contains("H34C00009"))
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Id no encontrado") AndAlso v.Contains("W34C00009"))
             Assert.Equal("", Texto(f, "TId"))
         End Using
     End Sub
