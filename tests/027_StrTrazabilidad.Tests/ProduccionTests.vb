@@ -136,4 +136,63 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' Pesaje de PRODUCTO (FOpPesaje PT) on workstation 001's TCP scale and label printer: the
+    ' location picked (Datos › Cambiar ubicación), the product label, the article typed and its
+    ' state, as the operator leaves them before F8 (read the scale) and F9 (save).
+    Private Shared Function PesajeProducto(b As Base027, articulo As String) As StrTrazabilidad.FOpPesaje
+        b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='CAMPT'")
+        b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('CAMPT', 'Camara producto')")
+        b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='PT1'")
+        b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PROD_TERMINADO) VALUES ('PT1', 'Producto', '^XA^FD{Id:COD_ARTICULO} NETO {Id:Cantidad:""0.00""} KG^FS^XZ', 1)")
+        b.Sql("DELETE FROM ELEM_RECEPCION WHERE COD_ARTICULO='" & articulo & "'")
+        Dim f = b.Mostrar(New StrTrazabilidad.FOpPesaje(StrTrazabilidad.FOpPesaje.TiposOperacion.PT))
+        ElegirEnLista(b, "CAMPT")
+        Base027.Clic(Base027.Ctl(f, "CambiarUbicacionMenuItem"))
+        Base027.Ctl(f, "StrEtiquetado1").CodigoEtiqueta = "PT1"
+        DirectCast(Base027.Ctl(f, "TCodArticulo"), TextBox).Text = articulo
+        Base027.Llamar(f, "CambiarArticuloManual")
+        DirectCast(Base027.Ctl(f, "CoEstado"), ComboBox).SelectedIndex = 0
+        Return f
+    End Function
+
+    Private Shared Sub Tecla(f As Form, k As Keys)
+        Base027.Llamar(f, "FOpPesaje_KeyDown", f, New KeyEventArgs(k))
+        Base027.Pausa(100)
+    End Sub
+
+    Private Shared Function Etiquetas(carpeta As String) As String()
+        Base027.Pausa(500)
+        Return If(Directory.Exists(carpeta), Directory.GetFiles(carpeta).OrderBy(Function(a) a).Select(Function(a) File.ReadAllText(a)).ToArray(), {})
+    End Function
+
+    ' An article made in its card with Uds left blank (its price type is the schema's default) is
+    ' weighed at the scale's 12.5 kg and its label carries that weight.
+    <Fact>
+    Public Sub ArticuloDeLaFicha_SePesaYEtiquetaConElPesoDeLaBascula()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "pt-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 12.5")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='PECH1'")
+                b.Dialogos.Acciones("FArticulosEditar") = Sub(d)
+                                                              Dim e = DirectCast(d, StrTrazabilidad.FArticulosEditar)
+                                                              e.TCodigo.Text = "PECH1"
+                                                              e.TNombre.Text = "Pechuga de pollo"
+                                                              Base027.Clic(e.BCerrar)
+                                                          End Sub
+                Base027.Clic(b.Mostrar(New StrTrazabilidad.FArticulosLista).BArticulosNuevo)
+                Dim f = PesajeProducto(b, "PECH1")
+                Tecla(f, Keys.F8)
+                Tecla(f, Keys.F9)
+                Assert.True("12.5|KG|CAMPT" = b.Valor("SELECT CAST(Cantidad AS TEXT) || '|' || UD || '|' || COD_UBICACION FROM ELEM_RECEPCION WHERE COD_ARTICULO='PECH1'"), String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal({"^XA^FDPECH1 NETO " & Format(12.5, "0.00") & " KG^FS^XZ"}, Etiquetas(carpeta))
+                f.Close()
+            Finally
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
 End Class

@@ -110,7 +110,7 @@ CREATE TABLE ARTICULOS (
     ETI_TEXTO_20 varchar(100),
     PESO_MEDIO decimal(18,4),
     EXP_PESO_MAX decimal(18,4),
-    TIPO_PRECIO varchar(20),
+    TIPO_PRECIO int DEFAULT 0,
     TipoIvaCompra varchar(20),
     TIPO_ALMACEN varchar(20),
     UD_FACT varchar(12),
