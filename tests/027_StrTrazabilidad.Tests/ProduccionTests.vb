@@ -195,4 +195,42 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' A weight the scale marks unstable shows the red bar and F9 refuses it, during the read and
+    ' after it: no element and no label; once the weight is stable F8 / F9 save it.
+    <Fact>
+    Public Sub PesoInestable_NoGrabaNiEtiqueta()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "pt-inestable-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 9.4 I")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='PECH2'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('PECH2', 'Pechuga fileteada')")
+                Dim f = PesajeProducto(b, "PECH2")
+                DirectCast(Base027.Ctl(Base027.Ctl(f, "Visor1"), "TReintentos"), Control).Text = "1"
+                ' F9 pressed while the scale is still being read (the visor lets the window take keys).
+                Dim t As New Timer With {.Interval = 1000}
+                AddHandler t.Tick, Sub()
+                                       t.Stop()
+                                       Tecla(f, Keys.F9)
+                                   End Sub
+                t.Start()
+                Tecla(f, Keys.F8)
+                Tecla(f, Keys.F9)
+                Assert.Equal(2, b.Dialogos.Vistos.Where(Function(v) v.Contains("Peso inestable")).Count)
+                Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM ELEM_RECEPCION WHERE COD_ARTICULO='PECH2'"))
+                Assert.Empty(Etiquetas(carpeta))
+                bascula.StandardInput.WriteLine("S")
+                Tecla(f, Keys.F8)
+                Tecla(f, Keys.F9)
+                Assert.Equal("9.4", b.Valor("SELECT CAST(Cantidad AS TEXT) FROM ELEM_RECEPCION WHERE COD_ARTICULO='PECH2'"))
+                Assert.Single(Etiquetas(carpeta))
+                f.Close()
+            Finally
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
 End Class

@@ -14,6 +14,8 @@ Namespace StrTrazabilidad
         End Enum
 
         Private _UltimoArticulo As String = ""
+        ' The last scale read gave no weight (unstable, or no answer): no save until a weight is read or typed.
+        Private _PesoNoLeido As Boolean
 
         Public Sub New(Operacion As TiposOperacion)
             InitializeComponent()
@@ -207,7 +209,7 @@ Namespace StrTrazabilidad
             Return True
         End Function
 
-        ''' <summary>Checks that what a weighing needs is there: article, date and, for receptions, the delivery note.</summary>
+        ''' <summary>Checks that what a weighing needs is there: article, date, for receptions the delivery note, and a weight when the scale's last read gave none.</summary>
         Private Function ComprobarDatos() As Boolean
             If TCodArticulo.Text = "" OrElse LNombreArticulo.Text = "" Then
                 MsgBox("Indique el artículo") : TCodArticulo.Focus() : Return False
@@ -221,13 +223,19 @@ Namespace StrTrazabilidad
             If CoEstado.Visible AndAlso CoEstado.Text = "" Then
                 MsgBox("Indique el estado") : CoEstado.Focus() : Return False
             End If
+            If _PesoNoLeido AndAlso Visor1.PesoBrutoVisor = 0 Then
+                MsgBox("Peso inestable o sin leer: vuelva a pesar") : Return False
+            End If
             Return True
         End Function
 
-        ''' <summary>Takes the scale's reading into the visor.</summary>
-        Private Sub ColocaPeso()
-            Visor1.LeerPeso(True)
-        End Sub
+        ''' <summary>Takes the scale's reading into the visor; False when it gave no weight (the visor's LeerPeso gives 0).</summary>
+        Private Function ColocaPeso() As Boolean
+            ' While the read lasts (the visor pauses between its retries and the window takes keys) there is no weight to save either.
+            _PesoNoLeido = True
+            _PesoNoLeido = Visor1.LeerPeso(True) = 0
+            Return Not _PesoNoLeido
+        End Function
 
         ''' <summary>Shows what the origin element typed in CoDetalleOrigen holds.</summary>
         Private Sub ColocaDatosIdOrigen()
