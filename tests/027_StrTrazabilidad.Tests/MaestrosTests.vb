@@ -161,4 +161,38 @@ Public Class MaestrosTests
         End Using
     End Sub
 
+    ' Definición de ETIQUETAS › Nuevo: a ZPL label of 120 characters is saved whole and listed; a
+    ' list whose query fails shows the error and the program goes on.
+    <Fact>
+    Public Sub Etiquetas_NuevaDe120Caracteres_SeGrabaYSeLista()
+        Using b As New Base027
+            Dim zpl = "^XA^FO140,40^A0N,45,45^FD{Id:COD_ARTICULO} {Id:ID}^FS^FO140,110^A0N,50,50^FDNETO {Id:Cantidad:""0.00""} KG^FS^PQ1,0,1,Y^XZ"
+            Assert.Equal(120, zpl.Length)
+            b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='PT120'")
+            b.Dialogos.Acciones("frmEtiqueta") = Sub(f)
+                                                     Escribir(f, "TCodigo", "PT120")
+                                                     Escribir(f, "TNombre", "Producto 120")
+                                                     Escribir(f, "TContenido", zpl)
+                                                     Base027.Llamar(f, "BBI_GrabarCerrar_ItemClick", Nothing, Nothing)
+                                                 End Sub
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "DefinicionEtiquetasMenuItem"))
+            Dim l = Base027.Abierto("FEtiquetas")
+            Base027.Clic(CerradorDialogos.Todos(l).First(Function(c) c.Text = "Nuevo"))
+            Assert.Equal(zpl, b.Valor("SELECT Contenido FROM TB_ETIQUETAS WHERE COD_ETIQUETA='PT120'"))
+            Dim filas = DirectCast(DirectCast(Base027.Ctl(l, "Grid"), DataGridView).DataSource, DataTable).Rows.Cast(Of DataRow)
+            Assert.True(filas.Any(Function(r) r("Contenido").ToString = zpl), String.Join(" / ", b.Dialogos.Vistos))
+            l.Close()
+            SW.Util.lanzarExcepcion = False
+            Try
+                Dim mala = b.Mostrar(New StrTrazabilidad.FListaDatos("Etiquetas", "SELECT Contenido FROM TB_ETIQUETAS_NO"))
+                Base027.Pausa(500)
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("TB_ETIQUETAS_NO"))
+                Assert.True(mala.Visible)
+            Finally
+                SW.Util.lanzarExcepcion = True
+            End Try
+        End Using
+    End Sub
+
 End Class

@@ -709,7 +709,7 @@ CREATE TABLE UT_Mail (
     BorrarSiExiste bit,
     BorrarTrasEnvio bit,
     Informe varchar(15),
-    Condicion varchar(200),
+    Condicion text,
     UpdateSql_OK text,
     UpdateSql_KO text,
     EjecutarTrasEnvio varchar(250),

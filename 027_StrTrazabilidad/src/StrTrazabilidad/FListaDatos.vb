@@ -85,12 +85,16 @@ Namespace StrTrazabilidad
         End Sub
 
         Public Overridable Sub Rellenar()
-            If Db Is Nothing Then Return
-            Preparar()
-            If String.IsNullOrEmpty(Sql) Then Return
-            Dim dt = ConsultaDT(Db, Sql, If(Valores, New Object() {}))
-            Grid.DataSource = dt
-            LInfo.Text = dt.Rows.Count & " filas"
+            Try
+                If Db Is Nothing Then Return
+                Preparar()
+                If String.IsNullOrEmpty(Sql) Then Return
+                Dim dt = ConsultaDT(Db, Sql, If(Valores, New Object() {}))
+                Grid.DataSource = dt
+                LInfo.Text = dt.Rows.Count & " filas"
+            Catch ex As Exception
+                SW.Util.MostrarError(ex)
+            End Try
         End Sub
 
         ''' <summary>The row under the cursor, or Nothing.</summary>
