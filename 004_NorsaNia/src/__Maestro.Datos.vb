@@ -130,9 +130,10 @@ Partial Public Class __Maestro
         Return Registro_C(Condicion(codigo), False, campos)
     End Function
 
+    ''' <summary>The field of the first record that meets the condition; "" when there is none (its callers take its text).</summary>
     Public Function ValorCampo_C(condicion As String, campo As String, Optional usarCache As Boolean = True) As Object
         Dim dr As DataRow = Registro_C(condicion, usarCache, campo)
-        If dr Is Nothing Then Return Nothing
+        If dr Is Nothing Then Return ""
         Return dr(0)
     End Function
 

@@ -112,4 +112,41 @@ Public Class VacunoTests
         End Using
     End Sub
 
+    ' With the Matanza_Vacuno module on, Matanza › Vacuno › Partidas de matanza › Nueva partida:
+    ' F3 with no supplier gets the lot's own refusal; with the supplier and its type the lot is saved.
+    <Fact>
+    Public Sub NuevaPartida_SinProveedorSeRechaza_ConProveedorSeGraba()
+        Using b As New Base027
+            b.ST.Modulos.CambiarActivacion("Matanza_Vacuno", True, "CLAVE_ACTIVACION")
+            Try
+                b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='GAN'")
+                b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('GAN', 'Ganaderos', 'P')")
+                b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='G47'")
+                b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE) VALUES ('G47', 'Ganadero 47')")
+                b.Sql("DELETE FROM MV_Partidas WHERE CodTercero='G47' OR Guia='GUIA-47'")
+                b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='MP'")
+                b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('MP', 'EMP1', '01', '" & Today.Year & "', 'MV', 0)")
+                b.Dialogos.Acciones("FMatVPartida") =
+                    Sub(p)
+                        DirectCast(Base027.Ctl(p, "TGuia"), TextBox).Text = "GUIA-47"
+                        Base027.Clic(Base027.Ctl(p, "TSB_Grabar"))
+                        DirectCast(Base027.Ctl(p, "TTercero"), TextBox).Text = "G47"
+                        DirectCast(Base027.Ctl(p, "LTipoTercero"), Label).Text = "GAN"
+                        Base027.Clic(Base027.Ctl(p, "TSB_Grabar"))
+                        Base027.Clic(Base027.Ctl(p, "TSB_Cancelar"))
+                    End Sub
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                Base027.Clic(Base027.Ctl(m, "MatVPartidasMenuItem"))
+                Dim lista = Base027.Abierto("FMatVPartidas")
+                Base027.Clic(Base027.Ctl(lista, "TSB_Nuevo"))
+                Base027.Pausa(500)
+                lista.Close()
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Tipo de tercero incorrecto"))
+                Assert.True("1|G47" = b.Valor("SELECT COUNT(*) || '|' || MAX(CodTercero) FROM MV_Partidas WHERE Guia='GUIA-47'"), String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                b.ST.Modulos.CambiarActivacion("Matanza_Vacuno", False, "CLAVE_ACTIVACION")
+            End Try
+        End Using
+    End Sub
+
 End Class
