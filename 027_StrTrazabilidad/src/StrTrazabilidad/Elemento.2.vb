@@ -377,7 +377,8 @@ Partial Friend Class Elemento
                 Case Else
                     MsgBox("Destino incorrecto:" & Destino)
             End Select
-            mvarTipoPrecio = _ST.Core.Empresa.Articulos.ValorCampo(Logistica.CodArticulo, "TIPO_PRECIO")
+            ' An article that does not exist reads "" here, taken as 0 (kilos), so the method goes on.
+            mvarTipoPrecio = _Sesion.Db.A_Integer(_ST.Core.Empresa.Articulos.ValorCampo(Logistica.CodArticulo, "TIPO_PRECIO"))
             ' TIPO_PRECIO 1 counts in units: quantities are the number of packages. Anything else
             ' counts in kilograms of net weight. 12 packages of 240 kg net give 12 UD, or 240 KG.
             If mvarTipoPrecio = 1 Then
