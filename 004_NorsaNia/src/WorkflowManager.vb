@@ -223,8 +223,8 @@ Public Class WorkflowManager
             Next
         End If
         ' The permission filter runs after the condition and run-limit checks, on the rows that
-        ' remain.
-        dt = Me.Conexion.Identificacion.EliminaRegistrosSinPermisos(dt, "WF_Ejecutar_tarea", "IdStep", "", False)
+        ' remain. A connection without identification filters nothing, as a master's permissions.
+        If Me.Conexion.Identificacion IsNot Nothing Then dt = Me.Conexion.Identificacion.EliminaRegistrosSinPermisos(dt, "WF_Ejecutar_tarea", "IdStep", "", False)
 
         Return dt
     End Function
@@ -257,7 +257,7 @@ Public Class WorkflowManager
         sql &= " AND RS.FechaPrevista<=GETDATE() ORDER BY DW.Orden"
 
         Dim dt = Me.Db.DataTable(sql, Nothing, "Table", False)
-        dt = Me.Conexion.Identificacion.EliminaRegistrosSinPermisos(dt, "WF_Ejecutar_tarea", "IdStep", "", False)
+        If Me.Conexion.Identificacion IsNot Nothing Then dt = Me.Conexion.Identificacion.EliminaRegistrosSinPermisos(dt, "WF_Ejecutar_tarea", "IdStep", "", False)
 
         Return dt
     End Function

@@ -28,6 +28,55 @@ Public Class TrabajosTests
         End Try
     End Sub
 
+    Private Shared Function Controles(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(h) {h}.Concat(Controles(h)))
+    End Function
+
+    ''' <summary>FMain's Plantillas button: the templates' list window.</summary>
+    Private Shared Function Plantillas(f As FMain) As NorsaNia.FMaestro
+        DirectCast(Controles(f).First(Function(c) c.Name = "BPlantillas"), Button).PerformClick()
+        Return f.MdiChildren.OfType(Of NorsaNia.FMaestro).Single
+    End Function
+
+    <Fact>
+    Public Sub PlantillasNuevoAbreLaFichaDePlantilla()
+        ' The window reads its icons from the Images folder that the program's build leaves beside it.
+        Dim raiz = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+        Assert.True(IO.Directory.Exists(IO.Path.Combine(raiz, "022_StrTextExtractor", "src", "bin", "Debug", "Images")))
+        IO.Directory.CreateDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Images"))
+        Dim f = B.Te.WinPantallaTextExtractor(False)
+        Dim abierta = ""
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   Dim e = Application.OpenForms.OfType(Of NorsaNia.FEdicion).FirstOrDefault(Function(x) x.Visible)
+                                   If e Is Nothing Then Return
+                                   abierta = e.Text
+                                   e.DialogResult = DialogResult.Cancel
+                               End Sub
+            t.Start()
+            Try
+                Plantillas(f).Z_BarManager.Items.Cast(Of DevExpress.XtraBars.BarItem).First(Function(i) i.Name = "TSB_Nuevo").PerformClick()
+            Finally
+                f.Close()
+            End Try
+        End Using
+        Assert.Equal("Nuevo registro: Plantillas", abierta)
+    End Sub
+
+    <Fact>
+    Public Sub PlantillasMenuActualSobreUnaPlantilla()
+        B.PlantillaFacturas()
+        Dim f = B.Te.WinPantallaTextExtractor(False)
+        Try
+            ' The extractor's connection has no identification: the workflows it lists are not filtered by permissions.
+            Dim actual = Controles(Plantillas(f)).OfType(Of ToolStrip).SelectMany(Function(t) t.Items.OfType(Of ToolStripDropDownItem)).First(Function(i) i.Text = "Actual")
+            actual.ShowDropDown()
+            Assert.False(actual.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Workflows").Enabled)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CargarDocumentosEnUnaSesion()
         Dim sesiones As New List(Of Integer)
