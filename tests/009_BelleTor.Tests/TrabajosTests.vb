@@ -21,6 +21,16 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub Conexion_FallidaDiceFallo()
+        Using f = Ventana()
+            Conexion("cadena;mal=formada")
+            Pulsar(f, "BSeleccionarConexion")
+            Assert.Equal("FALLO", Ctl(f, "LInfoConexion").Text)
+            Assert.False(Ctl(f, "GrDB").Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MostrarDatos_AbreLaRejillaDeEdicionConLasFilas()
         Using f = Principal(DbArticulos())
             Dim filas As Integer = -1

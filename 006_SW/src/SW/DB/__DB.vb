@@ -183,12 +183,11 @@ Namespace SW
             Return __WPantalla_Seleccion(dt, "Seleccione campo", "", "", multiSeleccion, 1, "", ",")
         End Function
 
-        ''' <summary>Picks a connection (type, connection string, name) and returns it opened; Nothing when cancelled or it can't connect.</summary>
+        ''' <summary>Picks a connection (type, connection string, name); Nothing when cancelled. The caller connects it (Conectar tells a failed connection).</summary>
         Public Shared Function __WPantalla_SeleccionarCnx() As __DB
             Using f As New FDbSeleccionarCnx
                 If f.ShowDialog() <> DialogResult.OK Then Return Nothing
-                Dim db As New __DB(f.z_TipoCnx, f.z_CadenaConexion, f.z_Nombre)
-                Return If(db.Conectar(), db, Nothing)
+                Return New __DB(f.z_TipoCnx, f.z_CadenaConexion, f.z_Nombre)
             End Using
         End Function
 
