@@ -63,6 +63,27 @@ public class TrabajosTests
     }
 
     [Fact]
+    public void Maestro_EditarUnaFamiliaGuardaSuFechaDeCreacion()
+    {
+        using var b = new Base();
+        Valor("Empresa1", "UPDATE TB_FAMILIAS SET FechaCrea='2024-03-15 23:16:11' WHERE Codigo='001'");
+        using var v = new Ventanas(Ventanas.Entrar("ADMIN", "admin").Append(e =>
+        {
+            var fe = (FEdicion)e;
+            fe.DimeControl("Nombre").Text = "Vacuno mayor";
+            fe.StrLayout.PulsarAceptar();
+        }).ToArray());
+        var f = b.Arrancar();
+        b.Pulsar("BBI_FrmMaestro");
+        var m = Assert.IsType<FMaestro>(Assert.Single(f.MdiChildren));
+        ((DevExpress.XtraBars.BarItem)Base.Campo(m, "TSB_Editar")).PerformClick();
+        Assert.Equal("Vacuno mayor", Valor("Empresa1", "SELECT Nombre FROM TB_FAMILIAS WHERE Codigo='001'"));
+        // The edit writes what was changed: the creation date keeps its time.
+        Assert.Equal(new System.DateTime(2024, 3, 15, 23, 16, 11), System.DateTime.Parse(Valor("Empresa1", "SELECT FechaCrea FROM TB_FAMILIAS WHERE Codigo='001'")));
+        Assert.Empty(v.Inesperadas);
+    }
+
+    [Fact]
     public void Maestro_FamiliasYTiposDeTercerosEnTabPages()
     {
         using var b = new Base();
