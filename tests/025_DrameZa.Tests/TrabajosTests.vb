@@ -4,6 +4,28 @@ Imports System.IO
 Public Class TrabajosTests
 
     <Fact>
+    Public Sub Tablas_EditarAbreLaFichaDeLaTabla()
+        ' The edit window reads its icons from the Images folder that the program's build leaves beside it.
+        Dim raiz = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+        Assert.True(Directory.Exists(Path.Combine(raiz, "025_DrameZa", "src", "bin", "Debug", "Images")))
+        Directory.CreateDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Images"))
+        Using b As New Base
+            b.Fila("ZI_TABLAS", {"INFORME", "TABLA", "ALIAS"}, {"CLI", "CLIENTES", "C"})
+            Using f As New FTablas(New __Informe(b.Db, "CLI", "", Nothing, False), FTablas.Acciones.Tablas)
+                f.Show()
+                Dim abierta = ""
+                Base.Cuando("FEdicion", Sub(e)
+                                            abierta = e.Text
+                                            e.DialogResult = DialogResult.Cancel
+                                        End Sub)
+                Base.Controles(f).OfType(Of ListView).Single.Items(0).Selected = True
+                Base.Controles(f).OfType(Of Button).Single(Function(c) c.Name = "BEditar").PerformClick()
+                Assert.Equal("Edición de registro:Tablas", abierta)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Diseno_LeeSeccionesYObjetosYMueveUnObjeto()
         Using b As New Base
             Dim inf As New __Informe(b.Db, "CLI", "", Nothing, False)
