@@ -79,9 +79,15 @@ Namespace SW
             If ds Is Nothing OrElse ds.Tables.Count = 0 Then Return False
             _adaptadores.Remove(ds)
             _adaptadores.Add(ds, adaptador)
+            AddHandler ds.Tables(0).ColumnChanging, AddressOf VacioEsNulo
             grid.DataSource = ds.Tables(0)
             Return True
         End Function
+
+        ''' <summary>"" written into a cell of a column that is not text leaves it without value (DBNull), as an emptied cell is stored.</summary>
+        Private Shared Sub VacioEsNulo(sender As Object, e As DataColumnChangeEventArgs)
+            If "".Equals(e.ProposedValue) AndAlso e.Column.DataType IsNot GetType(String) Then e.ProposedValue = DBNull.Value
+        End Sub
 
         ''' <summary>Writes back the edits made in a grid filled by DataGr_RellenaLista.</summary>
         Public Function DataGr_GrabaCambios(grid As DataGridView, ds As DataSet, Optional pedirConfirmacion As Boolean = False) As Boolean
