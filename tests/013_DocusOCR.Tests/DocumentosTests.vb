@@ -48,6 +48,31 @@ Public Class DocumentosTests
         Assert.False(C(Of Control)("PanelGenerico").Visible)
     End Sub
 
+    ' "L" in the total goes to the lines: the supplier's article (its price from A3) and its
+    ' quantity typed in the first line, then a second line typed in the new row below it.
+    <Fact>
+    Public Sub FacturaDeDosLineasTecleadas()
+        Documento("101", "15/03/2024", "OL-5", "L", False)
+        Dim g = C(Of StrControles.StrGrid)("StrGrLineas").StrGr
+        Dim Teclear = Sub(fila As Integer, col As Integer, texto As String)
+                          g.CurrentCell = g(col, fila)
+                          g.BeginEdit(True)
+                          g.EditingControl.Text = texto
+                          g.NotifyCurrentCellDirty(True)
+                          g.EndEdit()
+                      End Sub
+        Teclear(0, 1, "ACEITE")
+        Teclear(0, 5, "2")
+        Teclear(g.NewRowIndex, 1, "GASTOS")
+        Teclear(1, 5, "1")
+        Teclear(1, 6, "10")
+        Assert.Equal("78,10", C(Of Label)("LTotal").Text)
+        C(Of Button)("BProcesar").PerformClick()
+
+        Assert.Equal({"1 101 OL-5 70 8,1 78,1"}, Filas("SELECT NUMDOC, CODPRO, REFERENCIA, BASE, TOTIVA, TOTDOC FROM CABEFACC"))
+        Assert.Equal({"ACEITE 2 30 RED10", "GASTOS 1 10 ORD21"}, Filas("SELECT CODART, UNIDADES, PRECIO, TIPIVA FROM LINEFACT ORDER BY CODART"))
+    End Sub
+
     <Fact>
     Public Sub SoloSeProcesaUnDocumentoCompleto()
         Dim procesar = C(Of Button)("BProcesar")

@@ -101,7 +101,7 @@ Public Class BotonesPorcino2Tests
                             Dim tab = DirectCast(Base027.Ctl(r, "TabControl1"), TabControl)
                             tab.SelectedTab = DirectCast(Base027.Ctl(r, "TabLineas"), TabPage)
                             Dim lineas = DirectCast(Base027.Ctl(r, "StrGrLineas"), StrControles.StrGrid)
-                            Dim filas = Function() String.Join(",", lineas.Rows.Cast(Of DataGridViewRow).Select(Function(x) x.Cells(0).Value.ToString & ":" & x.Cells(1).Value.ToString & ":" & CDbl(x.Cells(5).Value)))
+                            Dim filas = Function() String.Join(",", lineas.Rows.Cast(Of DataGridViewRow).Where(Function(x) Not x.IsNewRow).Select(Function(x) x.Cells(0).Value.ToString & ":" & x.Cells(1).Value.ToString & ":" & CDbl(x.Cells(5).Value)))
                             ' (F5) Rehacer lista: the details of the line; Copiar: them to the clipboard.
                             Base027.Clic(Base027.Ctl(r, "TSB_DetalleRehacerLista"))
                             vistos.Add("lineas=" & filas())

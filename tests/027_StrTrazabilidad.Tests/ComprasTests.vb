@@ -95,6 +95,39 @@ Public Class ComprasTests
         End Using
     End Sub
 
+    ' FMain's Compras › Pedidos › Nuevo pedido for PC1 in series A: "Líneas del documento" saves
+    ' the header, then two lines typed in the grid's new row (article, kg ordered, price), saved.
+    <Fact>
+    Public Sub NuevoPedido_DosLineasTecleadasEnLaRejilla_SeGraban()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'A', 'EMP1', '01', '9999', 40, 0, 1)")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('LPC1','LPC2')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('LPC1', 'Lomo pedido', 0), ('LPC2', 'Panceta pedido', 0)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            b.Dialogos.Acciones("FAlbCEditar") =
+                Sub(e)
+                    Escribir(e, "TSerie", "A")
+                    Escribir(e, "LTipoTercero", "PRC")
+                    Escribir(e, "TTercero", "PC1")
+                    Salir(Ctrl(e, "TTercero"))
+                    Base027.Clic(Base027.Ctl(e, "BLineas"))
+                    Dim g = DirectCast(Base027.Ctl(e, "StrGrLineas"), StrControles.StrGrid).StrGr
+                    For Each l In {({"LPC1", "10", "4"}), ({"LPC2", "5", "6"})}
+                        Dim fila = g.NewRowIndex
+                        Teclear(g, fila, 4, l(0))
+                        Teclear(g, fila, 3, l(1))
+                        Teclear(g, fila, 9, l(2))
+                    Next
+                    Base027.Clic(Base027.Ctl(e, "TSB_Grabar"))
+                    e.Close()
+                End Sub
+            Base027.Clic(Base027.Ctl(m, "NuevoPedidoToolStripMenuItem"))
+            Dim lin = b.Valor("SELECT GROUP_CONCAT(L.COD_ARTICULO || ':' || L.CONCEPTO || ':' || L.KGS || ':' || L.PRECIO_DIV, ' ') FROM TB_ALBC_LIN L JOIN TB_ALBC_CAB C ON C.COD_PEDIDO=L.COD_PEDIDO WHERE C.COD_TERCERO='PC1'")
+            Assert.True(lin = "LPC1:Lomo pedido:10:4 LPC2:Panceta pedido:5:6", lin & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub AlbaranNuevo_ConUnProveedorQueNoExiste_NoSeGraba()
         Using b As New Base027

@@ -18,18 +18,6 @@ Public Class ExpedicionTests
         b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='CX1'")
     End Sub
 
-    ' Types a value in a cell of the lines grid as the user does (the new row included).
-    Private Shared Sub Teclear(g As DataGridView, fila As Integer, col As Integer, texto As String)
-        g.CurrentCell = g(col, fila)
-        ' Mono's grid puts its first current cell on column 0 whatever is asked: the user's click again.
-        If g.CurrentCell.ColumnIndex <> col Then g.CurrentCell = g(col, fila)
-        g.BeginEdit(True)
-        g.EditingControl.Text = texto
-        g.NotifyCurrentCellDirty(True)
-        g.CurrentCell = g(If(col = 4, 2, 4), fila)
-        Base027.Pausa(50)
-    End Sub
-
     ' Nuevo pedido of FMain for CX1: the lines button saves the header, then the lines are typed
     ' in a new row of the grid (article, units, kg). Returns the open editor.
     Private Shared Function Pedido(b As Base027, ParamArray lineas()() As String) As CalriRia.FAlbVEditar
@@ -41,19 +29,14 @@ Public Class ExpedicionTests
         f.TTercero.Text = "CX1"
         Base027.Llamar(f, "BLineas_Click", Base027.Ctl(f, "BLineas"), EventArgs.Empty)
         Dim g = DirectCast(Base027.Ctl(f, "StrGrLineas"), StrControles.StrGrid).DataGr
-        ' The new-row placeholder is offered. Mono's bound grid doubles rows added under it, so it
-        ' is off while the rows are added as the grid's own AddNew adds them, then back on.
-        Assert.True(g.AllowUserToAddRows)
-        g.AllowUserToAddRows = False
+        ' Each line in the grid's new row: it becomes the line, and the new row moves below it.
         For Each l In lineas
-            Dim t = DirectCast(g.DataSource, DataTable)
-            t.Rows.Add(t.NewRow())
-            Dim fila = t.Rows.Count - 1
+            Dim fila = g.NewRowIndex
             Teclear(g, fila, 4, l(0))
             Teclear(g, fila, 2, l(1))
             Teclear(g, fila, 3, l(2))
+            Assert.Equal(fila + 1, g.NewRowIndex)
         Next
-        g.AllowUserToAddRows = True
         Return f
     End Function
 
@@ -66,6 +49,44 @@ Public Class ExpedicionTests
             Dim docs = b.ST.Core.Empresa.Docs
             Dim lin = b.Valor("SELECT GROUP_CONCAT(SIGES_NMLINEA || ':' || COD_ARTICULO || ':' || CONCEPTO || ':' || PESO, ' ') FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'")
             Assert.True(lin = "1:AX1:Lomo:10 2:AX2:Panceta:4", lin & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' FMain's Ventas › Albaranes › Nuevo albarán (the program's own editor): two lines typed in the
+    ' grid's new row (article, price, kg delivered), saved and closed in series A.
+    <Fact>
+    Public Sub NuevoAlbaran_DosLineasTecleadas_SeGrabaYCierra()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='NoUsarScic'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('NoUsarScic', '1', '*', '*', '*')")
+            b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AV' AND Serie='A'")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AV', 'A', 'EMP1', '01', '9999', 0, 0, 1)")
+            b.ST.Core.IniciarParametros = True
+            Try
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                Base027.Clic(m.NuevoAlbaránToolStripMenuItem)
+                Dim f = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
+                f.LTipoTercero.Text = "CLX"
+                f.TTercero.Text = "CX1"
+                Base027.Llamar(f, "BLineas_Click", Base027.Ctl(f, "BLineas"), EventArgs.Empty)
+                Dim g = DirectCast(Base027.Ctl(f, "StrGrLineas"), StrControles.StrGrid).DataGr
+                For Each l In {({"AX1", "7", "10"}), ({"AX2", "9", "4"})}
+                    Dim fila = g.NewRowIndex
+                    Teclear(g, fila, 4, l(0))
+                    Teclear(g, fila, 8, l(1))
+                    Teclear(g, fila, 10, l(2))
+                Next
+                Dim cod = f._CodigoPedido
+                Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
+                Dim docs = b.ST.Core.Empresa.Docs
+                Assert.Equal("AX1:10:70 AX2:4:36", b.Valor("SELECT GROUP_CONCAT(COD_ARTICULO || ':' || KG_REAL || ':' || IMPORTE, ' ') FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'"))
+                Dim cab = b.Valor("SELECT SIGES_CDSERIE || '|' || BASE_EUR || '|' || (FECHA_CIERRE IS NOT NULL) FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'")
+                Assert.True("A|106|1" = cab, cab & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='NoUsarScic'")
+                b.ST.Core.IniciarParametros = True
+            End Try
         End Using
     End Sub
 

@@ -73,6 +73,19 @@ Public Module Respuestas
                                                    End Sub
     End Sub
 
+    ' Types a value in a cell of a lines grid as the user does (the new row included), then moves
+    ' to another cell of the row.
+    Public Sub Teclear(g As DataGridView, fila As Integer, col As Integer, texto As String)
+        g.CurrentCell = g(col, fila)
+        ' Mono's grid puts its first current cell on column 0 whatever is asked: the user's click again.
+        If g.CurrentCell.ColumnIndex <> col Then g.CurrentCell = g(col, fila)
+        g.BeginEdit(True)
+        g.EditingControl.Text = texto
+        g.NotifyCurrentCellDirty(True)
+        g.CurrentCell = g(If(col = 4, 2, 4), g.CurrentCell.RowIndex)
+        Base027.Pausa(50)
+    End Sub
+
     ' The text of a control or item of a form by its name.
     Public Function Texto(f As Object, nombre As String) As String
         Return CStr(Base027.Ctl(f, nombre).Text)

@@ -147,6 +147,15 @@ Public Class StrDataGr
 
     Protected Overrides Sub OnKeyDown(e As WF.KeyEventArgs)
         RaiseEvent KeyDownGrid(Me, e)
+        ' Delete asks UserDeletingRow for each chosen row, as the grid does on Windows (Mono's
+        ' takes them out without asking); the rows refused stay.
+        If Not e.Handled AndAlso e.KeyCode = WF.Keys.Delete AndAlso AllowUserToDeleteRows AndAlso Not IsCurrentCellInEditMode Then
+            For Each r In SelectedRows.Cast(Of WF.DataGridViewRow).Where(Function(f) Not f.IsNewRow).ToList
+                Dim a As New WF.DataGridViewRowCancelEventArgs(r)
+                OnUserDeletingRow(a)
+                If a.Cancel AndAlso r.Index >= 0 Then r.Selected = False
+            Next
+        End If
         If Not e.Handled Then MyBase.OnKeyDown(e)
     End Sub
 
@@ -159,6 +168,90 @@ Public Class StrDataGr
     Private Sub Edicion_TextChanged(sender As Object, e As EventArgs)
         If CurrentCell IsNot Nothing AndAlso IsCurrentCellInEditMode Then RaiseEvent CellTextChanged(Me, New WF.DataGridViewCellEventArgs(CurrentCell.ColumnIndex, CurrentCell.RowIndex))
     End Sub
+
+    Private _anadiendo As Boolean
+    Private _nueva As DataRow
+
+    ''' <summary>
+    ''' On a grid bound to a table, entering its new row (click, Tab, arrow) adds an empty row of
+    ''' the table there, as the grid does on Windows, and the line is typed into it; leaving it
+    ''' upwards with every cell still empty takes it out again. Mono's own new row (the binding's
+    ''' AddNew) moves the current cell while it adds, so typing went into another row and blank
+    ''' rows were left behind.
+    ''' </summary>
+    Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
+        If _anadiendo Then Return False
+        Dim vista = If(DataSource Is Nothing OrElse rowIndex < 0 OrElse Not AllowUserToAddRows, Nothing, TryCast(TryCast(BindingContext(DataSource, DataMember), WF.CurrencyManager)?.List, DataView))
+        If vista Is Nothing Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        Dim vacia = If(_nueva IsNot Nothing AndAlso _nueva.RowState = DataRowState.Added AndAlso _nueva.ItemArray.All(Function(v) v Is DBNull.Value OrElse "".Equals(v)), _nueva, Nothing)
+        Dim i = If(vacia Is Nothing, -1, vista.Cast(Of DataRowView).ToList.FindIndex(Function(f) f.Row Is vacia))
+        If rowIndex = NewRowIndex AndAlso vista.Count < Rows.Count - 1 Then
+            ' The current row is being taken out of the table: the row above it becomes current.
+            Return MyBase.SetCurrentCellAddressCore(If(rowIndex > 1, columnIndex, -1), If(rowIndex > 1, rowIndex - 2, -1), setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        ElseIf i >= 0 AndAlso rowIndex = NewRowIndex Then
+            rowIndex = i
+        ElseIf rowIndex = NewRowIndex Then
+            _anadiendo = True   ' the binding's moves while the row is added are not followed
+            Try
+                _nueva = vista.Table.NewRow()
+                vista.Table.Rows.Add(_nueva)
+            Finally
+                _anadiendo = False
+            End Try
+        End If
+        If Not MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick) Then Return False
+        If i >= 0 AndAlso rowIndex < i Then
+            _anadiendo = True
+            Try
+                vacia.Delete()
+            Finally
+                _anadiendo = False
+            End Try
+            _nueva = Nothing
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' On a grid without a data source, typing in its new row makes it a row of the grid first,
+    ''' with what the program wrote into it, as the grid does on Windows (a new row appears below
+    ''' it): Mono keeps it the new row while it is edited, so the values written into the line from
+    ''' what was typed were lost.
+    ''' </summary>
+    Public Overrides Function BeginEdit(selectAll As Boolean) As Boolean
+        If DataSource Is Nothing AndAlso AllowUserToAddRows AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex AndAlso Not _anadiendo Then
+            Dim c = CurrentCell.ColumnIndex
+            Dim valores = Rows(NewRowIndex).Cells.Cast(Of WF.DataGridViewCell).Select(Function(x) x.Value).ToArray
+            _anadiendo = True   ' Mono's own move back to the new row, when it leaves it, is not followed
+            Try
+                MyBase.SetCurrentCellAddressCore(c, Rows.Add(valores), True, False, False)
+                AllowUserToAddRows = False
+                AllowUserToAddRows = True
+            Finally
+                _anadiendo = False
+            End Try
+        End If
+        Return MyBase.BeginEdit(selectAll)
+    End Function
+
+    Protected Overrides Sub OnColumnAdded(e As WF.DataGridViewColumnEventArgs)
+        If e.Column.CellTemplate IsNot Nothing AndAlso e.Column.CellTemplate.GetType Is GetType(WF.DataGridViewTextBoxCell) Then e.Column.CellTemplate = New CeldaTexto
+        MyBase.OnColumnAdded(e)
+    End Sub
+
+    ''' <summary>
+    ''' A text cell whose value written while its row is the grid's new row reads back as written,
+    ''' as on Windows (Mono reads every cell of the new row as empty, and then raises no change
+    ''' for a value written there); a copy of the cell, outside the grid, holds it.
+    ''' </summary>
+    Private Class CeldaTexto
+        Inherits WF.DataGridViewTextBoxCell
+
+        Protected Overrides Function GetValue(rowIndex As Integer) As Object
+            If rowIndex >= 0 AndAlso DataGridView IsNot Nothing AndAlso rowIndex = DataGridView.NewRowIndex Then Return DirectCast(Clone(), WF.DataGridViewCell).Value
+            Return MyBase.GetValue(rowIndex)
+        End Function
+    End Class
 End Class
 
 ''' <summary>
@@ -169,7 +262,7 @@ End Class
 Public Class StrGrid
     Inherits WF.UserControl
 
-    Public ReadOnly Property StrGr As New StrDataGr With {.Dock = WF.DockStyle.Fill, .AllowUserToAddRows = False}
+    Public ReadOnly Property StrGr As New StrDataGr With {.Dock = WF.DockStyle.Fill}
     Private ReadOnly _titulo As New WF.Label With {.Dock = WF.DockStyle.Top, .Height = 20, .Visible = False}
     Private ReadOnly _pie As New WF.Label With {.Dock = WF.DockStyle.Bottom, .Height = 20, .Visible = False, .TextAlign = ContentAlignment.MiddleRight}
     Private ReadOnly _sumas As New Dictionary(Of Integer, String)

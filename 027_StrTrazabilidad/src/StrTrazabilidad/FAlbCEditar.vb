@@ -102,8 +102,6 @@ Partial Friend Class FAlbCEditar
       _ST.Core.Empresa.Almacen.Almacenes.WinRellenaCombo(SL_Almacen, "{OmitirAnulados}", "{CampoNombre}", False, "", "", False)
       _ClEvT = New CalriRia.__Core.__Empresa.__Terceros.__EventosTercero(_ST.Core)
       _ClEvT.AsignarEventos(True, "P", BTipoTercero, LTipoTercero, BTercero, TTercero, BCentro, TCentro, If(_EsNuevo, CoTipoOperacion, Nothing), Nothing, LTercero, LCentro, BLineas, TSL_Info, ImBloqueo)
-      ' Lines are typed in the grid's new row (the lines' loops leave that last row out).
-      StrGrLineas.StrGr.AllowUserToAddRows = True
       AddHandler StrGrLineas.StrGr.CellBeginEdit, AddressOf DataGrLineas_CellBeginEdit
       AddHandler StrGrLineas.StrGr.CellEnter, AddressOf DataGrLineas_CellEnter
       AddHandler StrGrLineas.StrGr.CellMouseDown, AddressOf DataGrLineas_CellMouseDown
