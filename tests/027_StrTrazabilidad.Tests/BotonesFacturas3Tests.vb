@@ -184,7 +184,7 @@ Public Class BotonesFacturas3Tests
     ' Ventas › Facturas › Nueva factura opens the new document's window (FDoc) as a sales invoice:
     ' customer HP1 and one line of article HPA (2 units at 10 per unit, VAT G), saved with F3, make
     ' a numbered invoice of the customer's series with its line and totals (24.20 with VAT), which
-    ' Calcular shows.
+    ' the window shows once saved.
     <Fact>
     Public Sub NuevaFactura_FDocGrabaLaFacturaDeVenta()
         Using b As New Base027
@@ -213,8 +213,7 @@ Public Class BotonesFacturas3Tests
                                               g.Rows(i).Cells(11).Value = 1 : g.Rows(i).Cells(14).Value = 10
                                               Base027.Llamar(f, "FDoc_KeyDown", f, New KeyEventArgs(Keys.F3))
                                               codigo = Texto(f, "LId")
-                                              Base027.Clic(Base027.Ctl(f, "TSB_Calcular"))
-                                              total = Texto(f, "LTotalEurCab")
+                                              total = Texto(f, "LTotalEurCab") & If(DirectCast(Base027.Ctl(f, "TSL_InfoError"), ToolStripItem).Visible, " ERROR", "")
                                               f.Close()
                                           End Sub
             Base027.Clic(Base027.Ctl(m, "VentasFraNuevo"))

@@ -92,9 +92,8 @@ Public Class VentasTests
         End Using
     End Sub
 
-    ' FMain's Ventas › Pedidos › Nuevo pedido (028 FAlbVEditar inside FMain) for customer CV1: the
-    ' lines button saves the header, then two articles go on the order. Returns its code.
-    Private Shared Function Pedido(b As Base027) As String
+    ' Customer CV1, supplier PV1, articles AV1 and AV2, no order of CV1, and the counters of series A.
+    Private Shared Sub Articulos(b As Base027)
         Terceros(b)
         b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('AV1','AV2')")
         b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, CH_VENTAS) VALUES ('AV1', 'Lomo', '', 1)")
@@ -105,6 +104,12 @@ Public Class VentasTests
         b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo IN ('AV','PV')")
         b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('PV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
         b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AV', 'A', 'EMP1', '01', '9999', 3, 0, 1)")
+    End Sub
+
+    ' FMain's Ventas › Pedidos › Nuevo pedido (028 FAlbVEditar inside FMain) for customer CV1: the
+    ' lines button saves the header, then two articles go on the order. Returns its code.
+    Private Shared Function Pedido(b As Base027) As String
+        Articulos(b)
         Dim m = b.Mostrar(New LorvaRa.FMain)
         Base027.Clic(m.VentasNuevoPedidoMenuItem)
         Dim f = DirectCast(Base027.Abierto("FAlbVEditar"), CalriRia.FAlbVEditar)
@@ -121,6 +126,63 @@ Public Class VentasTests
         f.Close()
         Return cod
     End Function
+
+    ' Two lines typed in the new row of the document window's (FDoc) grid: article, kg, price; then
+    ' F3. Returns the saved document's code.
+    Private Shared Function DosLineasYGrabar(f As Form, tercero As String) As String
+        Escribir(f, "TTercero", tercero)
+        Dim g = DirectCast(Base027.Ctl(f, "StrGrLineas"), StrControles.StrGrid).StrGr
+        For Each l In {({"AV1", "10", "6"}), ({"AV2", "4", "5"})}
+            Dim fila = g.NewRowIndex
+            Teclear(g, fila, 3, l(0))
+            Teclear(g, fila, 10, l(1))
+            Teclear(g, fila, 14, l(2))
+        Next
+        Base027.Llamar(f, "FDoc_KeyDown", f, New KeyEventArgs(Keys.F3))
+        Return Texto(f, "LId")
+    End Function
+
+    ' The VENTAS panel's Nuevo pedido opens the document window as a sales order of CV1: F3 saves
+    ' it with its two lines as the order screen does, and its totals are shown.
+    <Fact>
+    Public Sub PanelVentasNuevoPedido_GrabaElPedidoDeVentaTecleado()
+        Using b As New Base027
+            Articulos(b)
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "VentasPedNuevo"))
+            Dim f = Base027.Abierto("FDoc")
+            Assert.Equal("Pedido de cliente", f.Text)
+            Dim cod = DosLineasYGrabar(f, "CV1")
+            Dim docs = b.ST.Core.Empresa.Docs
+            Assert.True("CV1|AV1:10:6 AV2:4:5" = b.Valor("SELECT C.COD_TERCERO || '|' || GROUP_CONCAT(L.COD_ARTICULO || ':' || L.PESO || ':' || L.PRECIO, ' ') FROM " & docs.TablaAlbVCab & " C JOIN " & docs.TablaAlbVLin & " L ON L.COD_PEDIDO=C.COD_PEDIDO WHERE C.COD_PEDIDO='" & cod & "'"), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.False(DirectCast(Base027.Ctl(f, "TSL_InfoError"), ToolStripItem).Visible)
+            f.Close()
+        End Using
+    End Sub
+
+    ' The third party's analysis (028 FrmAnalisisTercero) of supplier PV1: Nuevo pedido de compra
+    ' opens the document window as a purchase order, which F3 saves with its two lines.
+    <Fact>
+    Public Sub AnalisisTerceroNuevoPedidoCompra_GrabaElPedidoDeCompraTecleado()
+        Using b As New Base027
+            Articulos(b)
+            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM TB_ALBC_CAB WHERE COD_TERCERO='PV1')")
+            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_TERCERO='PV1'")
+            b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC' AND Serie='A'")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'A', 'EMP1', '01', '9999', 0, 0, 1)")
+            Dim cod = "", titulo = ""
+            b.Dialogos.Acciones("FDoc") = Sub(f)
+                                              titulo = f.Text
+                                              cod = DosLineasYGrabar(f, "PV1")
+                                              f.Close()
+                                          End Sub
+            Using a As New CalriRia.FrmAnalisisTercero(b.ST.Core, "PV1")
+                Base027.Llamar(a, "BNuevoPedidoCompra_Click", Nothing, EventArgs.Empty)
+            End Using
+            Assert.Equal("Pedido a proveedor", titulo)
+            Assert.True("PV1|AV1:10:6 AV2:4:5" = b.Valor("SELECT C.COD_TERCERO || '|' || GROUP_CONCAT(L.COD_ARTICULO || ':' || L.KGS || ':' || L.PRECIO_DIV, ' ') FROM TB_ALBC_CAB C JOIN TB_ALBC_LIN L ON L.COD_PEDIDO=C.COD_PEDIDO WHERE C.COD_PEDIDO='" & cod & "'"), String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
 
     <Fact>
     Public Sub VentasNuevoPedido_DeFMain_GrabaElPedidoDelClienteConDosArticulos()

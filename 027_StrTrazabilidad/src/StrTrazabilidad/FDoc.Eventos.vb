@@ -13,8 +13,9 @@ Partial Public Class FDoc
         Try
             _Rellenando = True
             _EsFra = (z_Doc.Tipo = Doc.TiposDocumentos.FraV OrElse z_Doc.Tipo = Doc.TiposDocumentos.FraC)
-            _EsCompra = (z_Doc.Tipo = Doc.TiposDocumentos.OfeC OrElse z_Doc.Tipo = Doc.TiposDocumentos.FraC)
-            _NombreTipoDocumento = If(_EsFra, If(_EsCompra, "Factura de proveedor", "Factura a cliente"), If(_EsCompra, "Oferta de proveedor", "Oferta a cliente"))
+            _EsPed = (z_Doc.Tipo = Doc.TiposDocumentos.PedV OrElse z_Doc.Tipo = Doc.TiposDocumentos.PedC)
+            _EsCompra = (z_Doc.Tipo = Doc.TiposDocumentos.OfeC OrElse z_Doc.Tipo = Doc.TiposDocumentos.FraC OrElse z_Doc.Tipo = Doc.TiposDocumentos.PedC)
+            _NombreTipoDocumento = If(_EsFra, If(_EsCompra, "Factura de proveedor", "Factura a cliente"), If(_EsPed, If(_EsCompra, "Pedido a proveedor", "Pedido de cliente"), If(_EsCompra, "Oferta de proveedor", "Oferta a cliente")))
             Text = _NombreTipoDocumento
             TSB_Grabar.Visible = True
 
@@ -67,12 +68,16 @@ Partial Public Class FDoc
     End Sub
 
     Private _EsFra As Boolean
+    Private _EsPed As Boolean
 
     ''' <summary>
     ''' Saves the header and then each line of the grid that has an article or a concept. Returns
     ''' False, after a message, when the header or a line is refused. An invoice (FraV/FraC) is
     ''' numbered and saved once through Doc.Fra (header, then its new lines, then its totals), as
-    ''' the invoice screen saves one; its code goes into z_Doc.sId.
+    ''' the invoice screen saves one; its code goes into z_Doc.sId. An order (PedV/PedC) is saved
+    ''' the same way as the order screens save one: a sales order through the core's AlbV
+    ''' (GrabarCabecera, GrabarLineaPedido, Calcula), a purchase order through Doc.AlbC
+    ''' (GrabarCabecera, NuevaLinea, then the core's Calcular). The totals saved are shown.
     ''' </summary>
     Private Function Grabar() As Boolean
         Try
@@ -83,12 +88,16 @@ Partial Public Class FDoc
             If _EsFra Then
                 If z_Doc.sId = "" Then z_Doc.sId = Doc.Fra.GrabarCabecera(_EsCompra, "F", CDate(TFecha.Text), "", "", TTercero.Text, TCentro.Text, TipoTercero, "", 0, False, "", RegIvaPredefinido:=RegIva, RefTercero:=TReferencia.Text)
                 If z_Doc.sId = "" Then Return False
+            ElseIf _EsPed Then
+                If z_Doc.sId = "" Then z_Doc.sId = If(_EsCompra, Doc.AlbC.GrabarCabecera(CDate(TFecha.Text), CDate(TFecha.Text), TipoTercero, TTercero.Text, TCentro.Text),
+                                                      _ST.Core.Empresa.Docs.AlbV.GrabarCabecera("V", TTercero.Text, TCentro.Text, CDate(TFecha.Text), CDate(TFecha.Text), TipoTercero, RefCliente:=TReferencia.Text))
+                If z_Doc.sId = "" Then Return False
             ElseIf Not z_Doc.GrabarCabecera(_EsCompra, CDate(TFecha.Text), TipoTercero, TTercero.Text, TCentro.Text, TReferencia.Text,
                                         z_Doc.Estado, "", New String() {}, New String() {}, RespError) Then
                 MsgBox("No se ha podido grabar el documento: tercero " & TTercero.Text & vbCrLf & RespError)
                 Return False
             End If
-            LId.Text = If(_EsFra, z_Doc.sId, z_Doc.Id.ToString)
+            LId.Text = If(_EsFra OrElse _EsPed, z_Doc.sId, z_Doc.Id.ToString)
             Dim Orden As Integer = 0
             For Each Fila As System.Windows.Forms.DataGridViewRow In StrGrLineas.StrGr.Rows
                 If Fila.IsNewRow Then Continue For
@@ -97,12 +106,18 @@ Partial Public Class FDoc
                 If T(_ColCodigo) = "" AndAlso T(_ColDescripcion) = "" Then Continue For
                 Orden += 1
                 Dim Linea As Integer = CInt(N(_ColLinea))
-                If _EsFra Then
+                If _EsFra OrElse _EsPed Then
                     If Linea <> 0 Then Continue For
                     Dim TipIva As String = T(_ColTipIva), PIva As Double = 0, PRe As Double = 0
                     If TipIva <> "" Then _ST.Core.Sistema.TiposOperacion.DimeTipos(CDate(TFecha.Text), RegIva, TipIva, PIva, PRe)
                     Linea = Orden
-                    If Not Doc.Fra.NuevaLinea(_EsCompra, CDate(TFecha.Text), Doc.DimeTabla(z_Doc.Tipo, "C"), Doc.DimeTabla(z_Doc.Tipo, "L"), z_Doc.sId, Linea, CInt(N(_ColTipoPrecio)), TCentro.Text, CDec(N(_ColUnidades)), N(_ColKg), T(_ColCodigo), T(_ColDescripcion), "", N(_ColPrecio),
+                    If _EsPed AndAlso _EsCompra Then
+                        Linea = Doc.AlbC.NuevaLinea(z_Doc.sId, Doc.AlbC.DimeNumeroSiguienteLinea(z_Doc.sId), N(_ColUnidades), N(_ColKg), 0, 0, CInt(N(_ColTipoPrecio)), T(_ColCodigo), T(_ColDescripcion), N(_ColPrecio), TipIva, PIva)
+                    ElseIf _EsPed Then
+                        Linea = _ST.Core.Empresa.Docs.AlbV.GrabarLineaPedido(z_Doc.sId, CDate(TFecha.Text), T(_ColCodigo), UdsPedido:=N(_ColUnidades), KgsPedido:=N(_ColKg), Precio:=N(_ColPrecio), ConceptoPredefinido:=T(_ColDescripcion))
+                    End If
+                    If Linea = 0 Then Return False
+                    If _EsFra AndAlso Not Doc.Fra.NuevaLinea(_EsCompra, CDate(TFecha.Text), Doc.DimeTabla(z_Doc.Tipo, "C"), Doc.DimeTabla(z_Doc.Tipo, "L"), z_Doc.sId, Linea, CInt(N(_ColTipoPrecio)), TCentro.Text, CDec(N(_ColUnidades)), N(_ColKg), T(_ColCodigo), T(_ColDescripcion), "", N(_ColPrecio),
                                               _ST.Core.Empresa.Moneda, 0, 0, 0, 0, TipIva, PIva, PRe, 0, "", Date.MinValue, Date.MinValue, True) Then Return False
                 ElseIf Not z_Doc.GrabarLinea(_EsCompra, CDate(TFecha.Text), Linea = 0, Linea, Orden, T(_ColCodigo), T(_ColDescripcion),
                                          N(_ColUnidades), T(_ColTipoUd), N(_ColKg), CInt(N(_ColTipoPrecio)), N(_ColPrecio),
@@ -114,6 +129,9 @@ Partial Public Class FDoc
                 Fila.Cells(_ColOrden).Value = Orden
             Next
             If _EsFra Then Doc.Fra.Calcular(_EsCompra, z_Doc.sId, True)
+            If _EsPed AndAlso _EsCompra Then _ST.Core.Empresa.Docs.AlbC.Calcular(z_Doc.sId)
+            If _EsPed AndAlso Not _EsCompra Then _ST.Core.Empresa.Docs.AlbV.Calcula(z_Doc.sId, False, True)
+            If _EsFra OrElse _EsPed Then MostrarTotales()
             _HayCambios = False
             Return True
         Catch ex As Exception
@@ -292,12 +310,10 @@ Partial Public Class FDoc
         StrT.Informes.Iniciar(If(TST_FormatoImpresion.Text = "(Defecto)", If(_EsCompra, "OFEC", "OFEV"), TST_FormatoImpresion.Text), MdiParent)
     End Sub
 
-    ''' <summary>Calcular saves the offer, works out its lines, VAT summary and totals and shows the totals in euros; an invoice's totals are worked out by its save.</summary>
+    ''' <summary>Calcular saves the offer, works out its lines, VAT summary and totals and shows the totals in euros; an invoice's or order's totals are worked out and shown by its save.</summary>
     Private Sub TSB_Calcular_Click(sender As Object, e As EventArgs) Handles TSB_Calcular.Click
-        If _EsFra Then
-            If Not Grabar() Then Exit Sub
-            Dim V = Function(c As String) Format(SL.__DB.__A_Double(Doc.Fra.DimeValorCampo(_EsCompra, z_Doc.sId, c)), "0.00")
-            LBaseEur.Text = V("BASE_EUR") : LIvaEur.Text = V("IVA_EUR") : LReEur.Text = V("RE_EUR") : LIrpfEur.Text = V("IRPF_EUR") : LTotalEur.Text = V("TOTAL_EUR")
+        If _EsFra OrElse _EsPed Then
+            Grabar()
             Exit Sub
         End If
         If Not Grabar() OrElse Not z_Doc.Calcular() Then Exit Sub
@@ -306,6 +322,16 @@ Partial Public Class FDoc
         LReEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpReEur")), "0.00")
         LIrpfEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpIrpfEur")), "0.00")
         LTotalEur.Text = Format(SL.__DB.__A_Double(z_Doc.ValorCampoCabecera("ImpTotalEur")), "0.00")
+        TSL_InfoError.Visible = False
+    End Sub
+
+    ''' <summary>The totals in euros of the saved invoice or order (the order's own: a purchase order has no RE, a sales order no IRPF); the totals shown are then no longer in error.</summary>
+    Private Sub MostrarTotales()
+        Dim V = Function(c As String) Format(SL.__DB.__A_Double(If(_EsFra, Doc.Fra.DimeValorCampo(_EsCompra, z_Doc.sId, c), If(_EsCompra, Doc.AlbC.DimeValorCampo(z_Doc.sId, c), Doc.AlbV.DimeDato(z_Doc.sId, c)))), "0.00")
+        LBaseEur.Text = V("BASE_EUR") : LIvaEur.Text = V("IVA_EUR") : LTotalEur.Text = V("TOTAL_EUR")
+        If _EsFra OrElse Not _EsCompra Then LReEur.Text = V("RE_EUR")
+        If _EsFra OrElse _EsCompra Then LIrpfEur.Text = V("IRPF_EUR")
+        TSL_InfoError.Visible = False
     End Sub
 
     ''' <summary>The totals in euros repeated in the status bar (and the total in the header's box).</summary>
