@@ -31,6 +31,8 @@ Public Class BotonesAgruparTests
             Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
             DirectCast(Base027.Ctl(f, "LDISP"), ListBox).SetSelected(2, True)
             Base027.Clic(Base027.Ctl(f, "BFlecha_0"))
+            ' Total EUR: the amount of the note to invoice (1 ud at 5, 21% VAT).
+            Assert.Equal(Format(6.05, "0.00"), Texto(f, "LImporte_0"))
             Dim lalb = DirectCast(Base027.Ctl(f, "LALB"), ListBox)
             lalb.SelectedIndex = 2
             Dim n = b.Dialogos.Vistos.Count
