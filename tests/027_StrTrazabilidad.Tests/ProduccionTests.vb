@@ -136,4 +136,27 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' Operaciones › CYE › Plan. Producción: the plan's production orders, each with its rows'
+    ' boxes and kilos planned and produced.
+    <Fact>
+    Public Sub PlanProduccion_ListaLasOrdenesConLoProducido()
+        Using b As New Base027
+            b.Sql("DELETE FROM P_OrdenProd WHERE OrdenProd='OPH56'")
+            b.Sql("DELETE FROM P_OrdenProdPt WHERE OrdenProd='OPH56'")
+            b.Sql("INSERT INTO P_OrdenProd (OrdenProd, Nombre, Fecha) VALUES ('OPH56', 'Plan lunes', '2026-01-05')")
+            b.Sql("INSERT INTO P_OrdenProdPt (OrdenProd, Plantilla, Fase, Linea, Detalle, CodArticulo, Cajas, Peso_kg, CajasProd, kgProd) VALUES " &
+                  "('OPH56', 'P', 'F', 1, 'D', 'LOMO', 40, 400, 25, 248.5), ('OPH56', 'P', 'F', 2, 'D', 'PALETA', 10, 120, 10, 121)")
+            Dim orden As DataRow = Nothing
+            b.Dialogos.Acciones("FormProduccion") = Sub(f)
+                                                        Dim dt = DirectCast(DirectCast(Base027.Ctl(f, "Grid"), DataGridView).DataSource, DataTable)
+                                                        orden = dt.Select("OrdenProd='OPH56'").SingleOrDefault
+                                                        f.Close()
+                                                    End Sub
+            Dim op = b.Mostrar(New StrTrazabilidad.FrmOperaciones(b.ST.Core))
+            Base027.Clic(op.BCYE_PlanPT)
+            Assert.True(orden IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("Plan lunes|2|50|35|520|369.5", String.Join("|", {orden("Nombre"), orden("Lineas"), orden("Cajas"), orden("CajasProd"), CDbl(orden("Peso_kg")), CDbl(orden("kgProd"))}.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture))))
+        End Using
+    End Sub
+
 End Class

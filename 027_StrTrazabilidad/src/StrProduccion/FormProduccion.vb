@@ -1,7 +1,9 @@
 Namespace StrProduccion
     ''' <summary>
-    ''' The production screen of the cut-and-pack line: what was produced on a day (the elements
-    ''' with that production date), opened for the task the start names.
+    ''' The production screen of the cut-and-pack line, opened for the task the start names: the
+    ''' production orders of the plan with what their rows planned and produced (Produccion), the
+    ''' cutting parts (Proceso), or else what was produced on the day (the elements with that
+    ''' production date).
     ''' </summary>
     Public Class FormProduccion
         Inherits FListaDatos
@@ -21,12 +23,19 @@ Namespace StrProduccion
             {AccionesInicio.ParteDeEquipos, "Parte de equipos"}, {AccionesInicio.EtiquetadoCarroViandaPieza, "Etiquetado de carros de vianda (piezas)"},
             {AccionesInicio.EncajadoCarroVianda, "Encajado de carros de vianda"}, {AccionesInicio.EnfardadoFiambres, "Enfardado de fiambres"}}
 
+        Private Shared ReadOnly Consultas As New Dictionary(Of AccionesInicio, String) From {
+            {AccionesInicio.Produccion, "SELECT PT.OrdenProd,OP.Nombre,OP.Fecha,COUNT(*) AS Lineas,SUM(PT.Cajas) AS Cajas,SUM(PT.CajasProd) AS CajasProd," &
+                "SUM(PT.Peso_kg) AS Peso_kg,SUM(PT.kgProd) AS kgProd FROM P_OrdenProdPt PT LEFT JOIN P_OrdenProd OP ON OP.OrdenProd=PT.OrdenProd" &
+                " WHERE PT.FechaAnulacion IS NULL GROUP BY PT.OrdenProd,OP.Nombre,OP.Fecha ORDER BY OP.Fecha,PT.OrdenProd"},
+            {AccionesInicio.Proceso, "SELECT PARTE,NOMBRE,Fecha,Lote,FAMILIA,FECHA_DESPIECE FROM TB_PARTES WHERE Tipo='D' AND FechaAnulacion IS NULL ORDER BY Fecha DESC,PARTE"}}
+
         Public ReadOnly Property Accion As AccionesInicio
         Friend ReadOnly StrProduccion As __StrProduccion
 
         Public Sub New(strProduccion As __StrProduccion, Optional accion As AccionesInicio = AccionesInicio.Ninguna)
             MyBase.New(Titulos(accion), "SELECT ID,COD_ARTICULO,Lote,NumCajas,NumUnidades,PESO_BRUTO,TARA,Cantidad,COD_PALET,Destino,DestinoDetalle,FECHA_PROD FROM ELEM_RECEPCION" &
                        " WHERE FECHA_PROD>=@p0 AND FECHA_PROD<@p1 ORDER BY FECHA_PROD", Today, Today.AddDays(1))
+            If Consultas.ContainsKey(accion) Then Sql = Consultas(accion) : Valores = {}
             Me.StrProduccion = strProduccion
             Me.Accion = accion
         End Sub
