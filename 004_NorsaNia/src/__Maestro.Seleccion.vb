@@ -105,8 +105,8 @@ Partial Public Class __Maestro
     End Function
 
     ''' <summary>
-    ''' Fills a combo with the records meeting Condicion, showing CampoMostrar (with the code before
-    ''' it when MostrarCodigo) and keeping the code as the value; a blank line first when
+    ''' Fills a combo with the records meeting Condicion, showing the code and then CampoMostrar
+    ''' ("code - text" when MostrarCodigo) and keeping the code as the value; a blank line first when
     ''' LineaEnBlanco. ValorDefecto is selected when given.
     ''' </summary>
     Public Overridable Function WinRellenaCombo(Combo As ComboBox, Optional LineaEnBlanco As Boolean = False, Optional Condicion As String = "{OmitirAnulados}",
@@ -174,7 +174,11 @@ Partial Public Class __Maestro
         Return WinRellenaCombo(be, LineaEnBlanco, Condicion, CampoMostrar, False, Not NoEditable, ValorDefecto, Orden)
     End Function
 
-    ''' <summary>Rows Codigo/Texto of the records for a combo, a blank one first when asked.</summary>
+    ''' <summary>
+    ''' Rows Codigo/Texto of the records for a combo, a blank one first when asked. The text begins
+    ''' with the code (padded to the master's code length, as the program's other combos show it),
+    ''' so that readers of the combo's text take its first word as the code.
+    ''' </summary>
     Private Function DatosCombo(condicion As String, campoMostrar As String, mostrarCodigo As Boolean, lineaEnBlanco As Boolean, orden As String) As DataTable
         Dim mostrar As String = ReemplazaVariablesSql(If(campoMostrar = "", "{CampoNombre}", campoMostrar))
         If mostrar = "" Then mostrar = CampoCodigo
@@ -187,7 +191,7 @@ Partial Public Class __Maestro
         For Each r As DataRow In origen.Rows
             Dim codigo As String = ValorDeFila(r, "{CampoCodigo}")
             Dim texto As String = If(origen.Columns.Contains(mostrar), r(mostrar).ToString, codigo)
-            dt.Rows.Add(codigo, If(mostrarCodigo AndAlso texto <> codigo, codigo & " - " & texto, texto))
+            dt.Rows.Add(codigo, If(texto = codigo, texto, If(mostrarCodigo, codigo & " - ", codigo.PadRight(LongitudCampoCodigo) & " ") & texto))
         Next
         Return dt
     End Function

@@ -159,4 +159,37 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' INICIAR:TRANSFORMACION:DIVIDIR: 8 kg of an element in CAMARA 1 weighed on the scale and
+    ' CAMARA 2 chosen in the list of locations: the new element is stored in CAMARA 2's code.
+    <Fact>
+    Public Sub DividirElemento_ElNuevoQuedaEnLaUbicacionElegida()
+        Using b As New Base027
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 8")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='H56L'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('H56L', 'Lomo h56', 0)")
+                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion IN ('H56C1','H56C2')")
+                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('H56C1', 'CAMARA 1'), ('H56C2', 'CAMARA 2')")
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='5600000000001' OR ID_INICIAL='5600000000001'")
+                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, Destino, COD_UBICACION) VALUES ('5600000000001', 'H56L', 20, 0, 1, 'Almacen', 'H56C1')")
+                b.Sql("DELETE FROM P_TiposRegistros WHERE TipoRegistro='CJ'")
+                b.Sql("INSERT INTO P_TiposRegistros (TipoRegistro, Nombre) VALUES ('CJ', 'Caja')")
+                ' The scale's record type, asked as the window starts: Caja.
+                b.Dialogos.Acciones("Form") = Sub(w) Base027.Clic(CerradorDialogos.Todos(w).OfType(Of Button).First(Function(x) x.Text.StartsWith("CJ")))
+                b.Dialogos.Acciones("FOpDividirElemento") = Sub(f)
+                                                                DirectCast(Base027.Ctl(f, "TId"), TextBox).Text = "5600000000001"
+                                                                Base027.Llamar(f, "CargarId")
+                                                                Base027.Clic(Base027.Ctl(Base027.Ctl(f, "Visor1"), "BPeso"))
+                                                                DirectCast(Base027.Ctl(f, "CoUbicacion"), ComboBox).SelectedValue = "H56C2"
+                                                                Base027.Clic(Base027.Ctl(f, "BGrabar"))
+                                                                f.Close()
+                                                            End Sub
+                StrTrazabilidad.StrT.Operaciones.DividirElementos()
+                Assert.Equal("H56C2|H56C2", b.Valor("SELECT COD_UBICACION + '|' + DestinoDetalle FROM ELEM_RECEPCION WHERE ID_INICIAL='5600000000001'"))
+            Finally
+                Base027.Parar(bascula)
+            End Try
+        End Using
+    End Sub
+
 End Class
