@@ -208,6 +208,33 @@ Public Class BotonesVariosTests
         End Using
     End Sub
 
+    ' Control de tiempos › Nuevo: the operation and operator chosen are saved under an id of the
+    ' date, the workstation and a counter (14 digits), and Lista shows the record.
+    <Fact>
+    Public Sub ControlTiempos_NuevoRegistro_SaleEnLaLista()
+        Using b As New Base027
+            b.Sql("DELETE FROM TbControlTiempos WHERE Operario='H56O'")
+            b.Sql("DELETE FROM TbControlTiemposOperaciones WHERE tarea='H56T'")
+            b.Sql("INSERT INTO TbControlTiemposOperaciones (tarea, DESCRIPCION, Orden) VALUES ('H56T', 'Limpieza h56', 1)")
+            b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL='H56O'")
+            b.Sql("INSERT INTO PERSONAL (COD_PERSONAL, Cod_Pesonal, Nombre, CH_OPERARIO) VALUES ('H56O', 'H56O', 'Operario h56', 1)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "ControlDeTiemposToolStripMenuItem"))
+            Dim c = Base027.Abierto("FControlTiempos")
+            b.Dialogos.Acciones("FControlTiemposRegistro") = Sub(r)
+                                                                 SW.Form.Control.Combo.Situar(Base027.Ctl(r, "CoOperacion"), "H56T")
+                                                                 SW.Form.Control.Combo.Situar(Base027.Ctl(r, "CoOperario"), "H56O")
+                                                                 Base027.Clic(Base027.Ctl(r, "BAceptar"))
+                                                             End Sub
+            Base027.Clic(Base027.Ctl(c, "BNuevo"))
+            Dim id = b.Valor("SELECT Id FROM TbControlTiempos WHERE Operario='H56O'")
+            Assert.Equal(14, id.Length)
+            Base027.Clic(Base027.Ctl(c, "BListar"))
+            Dim fila = DirectCast(Base027.Ctl(c, "LV"), ListView).Items.Cast(Of ListViewItem).SingleOrDefault(Function(i) i.Text = id)
+            Assert.True(fila IsNot Nothing AndAlso fila.SubItems(2).Text = "H56O", String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Fichas_Calidad_SolicitudKJ_Clasificador_Borrar_Rehacer_Centro_Carpeta()
         Using b As New Base027

@@ -2236,7 +2236,7 @@ CREATE TABLE TbArtGruposElem (
 
 CREATE TABLE TbControlTiempos (
     FechaFin datetime,
-    ID int,
+    ID bigint,
     FechaInicio datetime,
     CreadoPuesto varchar(50),
     Horas decimal(18,4),
