@@ -54,7 +54,7 @@ namespace SqlServerStandIn
         {
             var outp = new List<string>();
             foreach (var batch in Regex.Split(sql ?? "", @"^\s*GO\s*$", RegexOptions.Multiline | RegexOptions.IgnoreCase))
-                foreach (var st in Split(Tokenize(batch), K.Semi))
+                foreach (var st in StatementsOf(Tokenize(batch)))
                 {
                     Trim(st);
                     if (st.Count == 0) continue;
@@ -70,7 +70,7 @@ namespace SqlServerStandIn
         {
             var outp = new List<string>();
             foreach (var batch in Regex.Split(sql ?? "", @"^\s*GO\s*$", RegexOptions.Multiline | RegexOptions.IgnoreCase))
-                foreach (var st in Split(Tokenize(batch), K.Semi))
+                foreach (var st in StatementsOf(Tokenize(batch)))
                 {
                     Trim(st);
                     if (st.Count > 0) outp.Add(Text(st));
@@ -187,6 +187,24 @@ namespace SqlServerStandIn
             foreach (var n in l) if (n.Kind == kind) r.Add(new List<N>()); else r[r.Count - 1].Add(n);
             return r;
         }
+
+        /// <summary>The statements of a batch: each ends at ';' or, as T-SQL needs none, where an INSERT, UPDATE or DELETE begins after one of those.</summary>
+        static IEnumerable<List<N>> StatementsOf(List<N> batch)
+        {
+            foreach (var st in Split(batch, K.Semi))
+            {
+                var cur = new List<N>();
+                foreach (var n in st)
+                {
+                    var first = cur.FirstOrDefault(x => x.Kind != K.Ws);
+                    if (IsDml(n) && first != null && IsDml(first)) { yield return cur; cur = new List<N>(); }
+                    cur.Add(n);
+                }
+                yield return cur;
+            }
+        }
+
+        static bool IsDml(N n) => n.Is("INSERT") || n.Is("UPDATE") || n.Is("DELETE");
 
         static void Trim(List<N> l)
         {

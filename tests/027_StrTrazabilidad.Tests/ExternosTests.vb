@@ -310,4 +310,33 @@ Public Class ExternosTests
         End Using
     End Sub
 
+    ' Enviar › Artículos y familias, those marked for the Pocket PC, sent together (not one by one):
+    ' the families and the marked articles reach the salesmen's database and the window reports each
+    ' table's count.
+    <Fact>
+    Public Sub Pocket_EnviaLasFamiliasYLosArticulosMarcados()
+        Using b As New Base027
+            Dim ws = DatosPocket(b, "clave")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('H56P1','H56P2','H56P3')")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, TIPO_PRECIO, CH_POCKET_PC) VALUES ('H56P1', 'Lomo pocket', 'H56F', 0, 1), ('H56P2', 'Chorizo pocket', 'H56F', 1, 1), ('H56P3', 'Paleta', 'H56F', 0, 0)")
+                b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo='H56F'")
+                b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('H56F', 'Cerdo h56')")
+                Dim str As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=localhost;database=str", "str")
+                Assert.True(str.Conectar)
+                Dim f = b.Mostrar(New LorvaRa.FPocketPc)
+                DirectCast(Base027.Ctl(f, "RaArtMarcados"), RadioButton).Checked = True
+                Base027.Clic(Base027.Ctl(f, "BArtEnviar"))
+                Assert.Equal("H56P1|Lomo pocket|H56F|0,H56P2|Chorizo pocket|H56F|1", str.DimeValorCampo("SELECT GROUP_CONCAT(A) FROM (SELECT CODIGO + '|' + NOMBRE + '|' + FAMILIA + '|' + CAST(TIPO_PRECIO AS varchar(5)) AS A FROM PocketTArticulos WHERE CODIGO LIKE 'H56%' ORDER BY CODIGO)").ToString)
+                Assert.Equal("Cerdo h56", str.DimeValorCampo("SELECT NOMBRE FROM PocketTFamilias WHERE EMPRESA='EMP1' AND CODIGO='H56F'").ToString)
+                Dim articulos = CInt(str.DimeValorCampo("SELECT COUNT(*) FROM PocketTArticulos"))
+                str.Conexion.Close()
+                Dim info = DirectCast(Base027.Ctl(f, "LInfoTraspaso"), Label).Text
+                Assert.True(info.Contains("PocketTArticulos  Borradas:0    Insertados:" & articulos), info & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                Base027.Parar(ws)
+            End Try
+        End Using
+    End Sub
+
 End Class
