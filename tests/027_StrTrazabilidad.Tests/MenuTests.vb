@@ -242,6 +242,33 @@ Public Class MenuTests
         End Using
     End Sub
 
+    ' Utilidades › Pruebas comunicaciones con PLC Siemens: the window FMain opens beside it writes a
+    ' value to a data block of the S7 PLC (stubs/S7Plc, on the port typed) and reads it back.
+    <Fact>
+    Public Sub PruebasPlc_EscribeUnValorYLoLee()
+        Using b As New Base027
+            Dim plc = Base027.StandIn("S7Plc", "10256")
+            Try
+                Dim f = b.Mostrar(New LorvaRa.FMain)
+                Base027.Clic(Base027.Ctl(f, "PruebasPlcMenuItem"))
+                Dim p = Base027.Abierto("FormPrincipal")
+                DirectCast(Base027.Ctl(p, "TPuerto"), TextBox).Text = "10256"
+                DirectCast(Base027.Ctl(p, "TDB"), TextBox).Text = "5"
+                DirectCast(Base027.Ctl(p, "TValor"), TextBox).Text = "1234"
+                Dim boton = Function(t As String) CerradorDialogos.Todos(p).OfType(Of Button).First(Function(x) x.Text = t)
+                Base027.Clic(boton("Escribir"))
+                Dim resultado = DirectCast(Base027.Ctl(p, "LResultado"), Label)
+                Assert.Equal("Escrito", resultado.Text)
+                DirectCast(Base027.Ctl(p, "TValor"), TextBox).Text = ""
+                Base027.Clic(boton("Leer"))
+                Assert.Equal("Valor: 1234", resultado.Text)
+                p.Close()
+            Finally
+                Base027.Parar(plc)
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub VentasListaDePedidos_AbreLaListaDePedidos()
         Using b As New Base027

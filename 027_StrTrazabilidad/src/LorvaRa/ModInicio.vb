@@ -32,7 +32,9 @@ Module ModInicio
                 Dim FormMain As New StrAuth.FrmMain(_ST.Auth) : FormMain.ShowDialog()
                 End
             Else
-                Dim FormMain As New FMain : FormMain.ShowDialog()
+                ' The main window runs the program's message loop, not a modal one: the windows it opens
+                ' with Show stay usable beside it (under Mono a modal loop raised it over them).
+                Dim FormMain As New FMain : Application.Run(FormMain)
                 End
             End If
         End If
