@@ -227,6 +227,15 @@ Partial Public Class FrmEditarID
 
             End If
 
+            ' The logistics viewer only displays this record. Its setup, weight and timer buttons
+            ' are hidden and the control is disabled. It gets the record before the prices, whose
+            ' amounts read its net weight and packages.
+            StrVisor1.Logistica = __Logistica.__NuevaLogistica(_core, _dr)
+            StrVisor1.BSetup.Visible = False
+            StrVisor1.BPeso.Visible = False
+            StrVisor1.BTimer.Visible = False
+            StrVisor1.Enabled = False
+
             ' Shows at least two and at most four decimals with group separators, e.g. 1234.5
             ' shows as 1,234.50 with invariant separators.
             TPrecioCompra.Text = Format(_core.dbE.A_Decimal(_dr("PRECIO_COMPRA")), "#,###,##0.00##")
@@ -346,15 +355,6 @@ Partial Public Class FrmEditarID
             TCliente.Text = _dr("COD_CLIENTE").ToString
             TAlbV.Text = _dr("Cod_Pedido_VENTA").ToString
             TAlbVLin.Text = _dr("Lin_Pedido").ToString
-
-
-            ' The logistics viewer only displays this record. Its setup, weight and timer buttons
-            ' are hidden and the control is disabled.
-            StrVisor1.Logistica = __Logistica.__NuevaLogistica(_core, _dr)
-            StrVisor1.BSetup.Visible = False
-            StrVisor1.BPeso.Visible = False
-            StrVisor1.BTimer.Visible = False
-            StrVisor1.Enabled = False
 
 
             TFamilia.Text = _dr("FAMILIA").ToString

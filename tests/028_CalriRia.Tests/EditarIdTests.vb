@@ -22,4 +22,20 @@ Public Class EditarIdTests
         End Using
     End Sub
 
+    ' An element of 21 kg net (22 gross, 1 tare) bought at 2.90 a kg: its amount is 60.90.
+    <Fact>
+    Public Sub ElImporteDeCompraEsElPesoNetoPorElPrecio()
+        Using b As New Base
+            b.Sql("DELETE FROM ELEM_RECEPCION")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_CORTO, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, ESTADO, TipoRegistro, PRECIO_COMPRA, TIPO_PR, Origen) VALUES ('2612150010002', '0002', 'A1', 22, 1, 1, 'F', 'CJ', 2.9, 0, 'Recepcion')")
+            Dim importe As String = Nothing
+            b.Dialogos.Acciones("FrmEditarID") = Sub(f)
+                                                     importe = CType(Base.Ctl(f, "TImporteCompra"), Control).Text
+                                                     Base.Llamar(f, "BCerrar_Click", Nothing, EventArgs.Empty)
+                                                 End Sub
+            Assert.True(b.Core.Empresa.ProduccionElementos.WinPantallaEditarId("0002"))
+            Assert.Equal(Format(60.9D, b.Core.FormatoEur), importe)
+        End Using
+    End Sub
+
 End Class
