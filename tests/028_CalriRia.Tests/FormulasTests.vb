@@ -40,6 +40,24 @@ Public Class FormulasTests
         End Using
     End Sub
 
+    ' The list opens with its first formula's lines shown; picking the second shows its own.
+    <Fact>
+    Public Sub AlAbrirMuestraLasLineasDeLaPrimeraYAlElegirOtraLasSuyas()
+        Using b As New Base
+            b.Sql("DELETE FROM MRP_Formulas")
+            b.Sql("DELETE FROM MRP_FormulasLin")
+            b.Sql("INSERT INTO MRP_Formulas (TipoFormula, Formula, Version, Nombre, Estado) VALUES ('DES', 'CANAL', '1', 'Despiece canal', 'Vigente'), ('DES', 'PALETA', '1', 'Despiece paleta', 'Vigente')")
+            b.Sql("INSERT INTO MRP_FormulasLin (TipoFormula, Formula, Version, Linea, TipoLinea, CodArticulo, Orden, Cantidad_IN, Cantidad_OUT) VALUES " &
+                  "('DES', 'CANAL', '1', 1, 'IN', 'CAN1', 1, 100, NULL), ('DES', 'CANAL', '1', 2, 'OUT', 'LOM1', 2, NULL, 20), " &
+                  "('DES', 'PALETA', '1', 1, 'IN', 'PAL1', 1, 10, NULL), ('DES', 'PALETA', '1', 2, 'OUT', 'MAG1', 2, NULL, 6)")
+            Dim f = b.Mostrar(b.Core.Empresa.Formulas.WinPantallaMaestro())
+            Assert.Equal("CAN1|LOM1", Filas(f, "GridIn")(0)("CodArticulo").ToString & "|" & Filas(f, "GridOut")(0)("CodArticulo").ToString)
+            CType(Base.Ctl(f, "GridView1"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 1
+            Base.Pausa()
+            Assert.Equal("PAL1|MAG1", Filas(f, "GridIn")(0)("CodArticulo").ToString & "|" & Filas(f, "GridOut")(0)("CodArticulo").ToString)
+        End Using
+    End Sub
+
     ' The rows a grid of the form shows.
     Private Shared Function Filas(f As Form, grid As String) As DataRow()
         Dim d = CType(Base.Ctl(f, grid), DevExpress.XtraGrid.GridControl).DataSource

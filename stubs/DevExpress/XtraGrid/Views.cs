@@ -162,7 +162,7 @@ namespace DevExpress.XtraGrid.Views.Base
         internal BindingSource Source;
         internal DataView OwnView;
         IList sourceList;
-        int updating; bool binding; int lastFocused = GridControl.InvalidRowHandle; GridColumn lastFocusedColumn;
+        int updating; bool binding, selPending; int lastFocused = GridControl.InvalidRowHandle; GridColumn lastFocusedColumn;
         string activeFilter = "", findText = "";
         readonly Dictionary<object, Dictionary<GridColumn, object>> unbound = new Dictionary<object, Dictionary<GridColumn, object>>();
         DataGridView hooked;
@@ -233,6 +233,7 @@ namespace DevExpress.XtraGrid.Views.Base
             }
             finally { binding = false; }
             RaiseDataSourceChanged();
+            selPending = true;
             CheckFocusChange();
         }
         public override void RefreshData() { if (OwnView == null && Source != null) Source.ResetBindings(false); else Bind(); }
@@ -451,6 +452,8 @@ namespace DevExpress.XtraGrid.Views.Base
             if (now != lastFocused) { int prev = lastFocused; lastFocused = now; FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(prev, now)); }
             var col = FocusedColumn;
             if (col != lastFocusedColumn) { var p = lastFocusedColumn; lastFocusedColumn = col; FocusedColumnChanged?.Invoke(this, new FocusedColumnChangedEventArgs(p, col)); }
+            // New data selects the row that takes the focus (SelectionChanged, as on a click).
+            if (selPending && now >= 0) { selPending = false; RaiseSelectionChanged(); }
         }
 
         internal virtual bool MultiSelectOn => false;
