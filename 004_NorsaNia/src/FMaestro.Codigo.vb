@@ -367,7 +367,7 @@ Partial Public Class FMaestro
             If cancelar Then Return
             Dim id As Integer = 0
             Dim codigo As String = ""
-            If _maestro.WinPantallaNuevo(id, codigo) = DialogResult.OK Then RellenaLista(True)
+            If _maestro.WinPantallaNuevo(id, codigo, Nothing, Nothing, _filtro) = DialogResult.OK Then RellenaLista(True)
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
         End Try

@@ -24,4 +24,47 @@ Public Class ContratoTests
         End Using
     End Sub
 
+    ' The sales contracts' list (Ventas › Contratos): Nuevo, code, name and type, saved; a line of
+    ' 1000 kg at 7 saved; the contract reopened shows its line in the line's boxes.
+    <Fact>
+    Public Sub NuevoDeLaListaConUnaLineaSeReabreConSusValores()
+        Using b As New Base
+            b.Sql("DELETE FROM ContratosCab")
+            b.Sql("DELETE FROM ContratosLin")
+            b.Sql("DELETE FROM ContratosTipos")
+            b.Sql("INSERT INTO ContratosTipos (Tipo, Nombre, Ventas) VALUES ('ANUAL', 'Anual', 1)")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='LOMO1'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_VENTAS) VALUES ('LOMO1', 'Lomo fresco', 1)")
+            Dim lista = b.Core.Empresa.Contratos.WinPantallaMaestro(Nothing, "EsCompra=0")
+            b.Dialogos.Acciones("frmContrato") = Sub(f)
+                                                     CType(Base.Ctl(f, "TCodigo"), Control).Text = "CV"
+                                                     CType(Base.Ctl(f, "TNombre"), Control).Text = "Suministro lomo"
+                                                     Base.Ctl(f, "SL_TipoContrato").ValorCodigo = "ANUAL"
+                                                     Base.Llamar(f, "BBI_Grabar_ItemClick", Nothing, Nothing)
+                                                     Base.Llamar(f, "BNuevaLinea_Click", Nothing, EventArgs.Empty)
+                                                     Base.Ctl(f, "SL_Articulo").ValorCodigo = "LOMO1"
+                                                     CType(Base.Ctl(f, "TCantidadEstimada"), Control).Text = "1000"
+                                                     CType(Base.Ctl(f, "TPrecio"), Control).Text = "7"
+                                                     Base.Llamar(f, "BGrabarLinea_Click", Nothing, EventArgs.Empty)
+                                                     Base.Llamar(f, "BBI_GrabarCerrar_ItemClick", Nothing, Nothing)
+                                                 End Sub
+            Base.Llamar(lista, "TSB_Nuevo_ItemClick", Nothing, Nothing)
+            Dim id = CInt(b.Valor("SELECT IdContrato FROM ContratosCab WHERE Contrato='CV'"))
+            Assert.Equal("0|ANUAL", b.Valor("SELECT CAST(C.EsCompra AS INT) || '|' || T.Tipo FROM ContratosCab C JOIN ContratosTipos T ON T.IdTipo=C.IdTipo WHERE C.IdContrato=" & id))
+            Assert.Equal("LOMO1|Lomo fresco|1000|7|7000|kg", b.Valor("SELECT CodArticulo || '|' || Concepto || '|' || CAST(CantidadEstimada AS INT) || '|' || CAST(PrecioMon AS INT) || '|' || CAST(ImporteMon AS INT) || '|' || UdPrecio FROM ContratosLin WHERE IdContrato=" & id))
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("frmContrato") = Sub(f)
+                                                     CType(Base.Ctl(f, "XtraTabC"), DevExpress.XtraTab.XtraTabControl).SelectedTabPage = CType(Base.Ctl(f, "XtraTabPageLineas"), DevExpress.XtraTab.XtraTabPage)
+                                                     Base.Pausa()
+                                                     vistos.Add(Base.Ctl(f, "SL_Articulo").ValorCodigo)
+                                                     For Each n In {"TCantidadEstimada", "TPrecio"}
+                                                         vistos.Add(CType(Base.Ctl(f, n), Control).Text)
+                                                     Next
+                                                     f.Close()
+                                                 End Sub
+            b.Core.Empresa.Contratos.WinPantallaEditar(id)
+            Assert.Equal({"LOMO1", "1000", "7"}, vistos)
+        End Using
+    End Sub
+
 End Class

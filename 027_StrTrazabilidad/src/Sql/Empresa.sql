@@ -330,6 +330,7 @@ CREATE TABLE ContratosLin (
     FechaAnulacion datetime,
     Observacion text,
     PrecioMon decimal(18,4),
+    PrecioEur decimal(18,4),
     PDto1 decimal(18,4),
     PDto2 decimal(18,4),
     PDto3 decimal(18,4),
@@ -339,8 +340,10 @@ CREATE TABLE ContratosLin (
     Concepto varchar(100),
     Descripcion varchar(100),
     CantidadEstimada decimal(18,4),
-    UdPrecio decimal(18,4),
+    UdPrecio varchar(20),
+    PrecioNetoMon decimal(18,4),
     PrecioNetoEur decimal(18,4),
+    ImporteMon decimal(18,4),
     ImporteEur decimal(18,4),
     IdRen int,
     Periodo varchar(50),
@@ -365,6 +368,7 @@ CREATE TABLE ContratosRenova (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
+    IdContrato int,
     VigenteHasta datetime,
     VigenteDesde datetime
 );
@@ -3113,7 +3117,10 @@ CREATE TABLE TB_CABFACTC (
     USUARIO_CONTA varchar(20),
     -- Who sent the invoice by e-mail and when (Doc.Fra.EnviarPorEmail, FFrasLista's Enviar por email).
     EmailUsuario varchar(100),
-    EmailFecha datetime
+    EmailFecha datetime,
+    -- The purchase contract the invoice follows and its annulment (the contract's Seguimiento tab).
+    IdContrato int,
+    FechaAnulacion datetime
 );
 
 CREATE TABLE TB_CABLIQ (
@@ -4828,7 +4835,9 @@ CREATE TABLE TB_PEDIDOS (
     TOTAL_PTS decimal(18,4),
     TOTAL_KG_SERV decimal(18,4),
     -- The customer's risk check sums the closed notes not yet passed to the fiscal books by this flag (AlbVCampoRiesgo's default).
-    CH_EXP_SIGES bit
+    CH_EXP_SIGES bit,
+    -- The sales contract the order follows (the contract's documents and Seguimiento tab).
+    IdContrato int
 );
 
 CREATE TABLE TB_PED_ENVASES (
