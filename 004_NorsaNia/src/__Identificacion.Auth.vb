@@ -63,19 +63,27 @@ Partial Public Class __Identificacion
         Loop
     End Function
 
-    ''' <summary>Sets the application (and its id from S_Aplicaciones, when the table has it) whose permissions apply.</summary>
+    ''' <summary>
+    ''' Sets the application (and its id from S_Aplicaciones, when the table has it) whose permissions apply,
+    ''' given by its name or its program's AssemblyName (as the hub's buttons hand it on).
+    ''' </summary>
     Public Function CambiarAplicacion(aplicacion_ As String) As Boolean
         Aplicacion = If(aplicacion_, "")
-        Dim dt As DataTable = If(_db Is Nothing, Nothing, __Consulta.Tabla(_db, "SELECT IdAplicacion FROM S_Aplicaciones WHERE Aplicacion=@p0", Aplicacion))
+        Dim dt As DataTable = If(_db Is Nothing, Nothing, __Consulta.Tabla(_db, "SELECT IdAplicacion, Aplicacion FROM S_Aplicaciones WHERE Aplicacion=@p0 OR AssemblyName=@p0 ORDER BY CASE WHEN Aplicacion=@p0 THEN 0 ELSE 1 END", Aplicacion))
         IdAplicacion = If(dt Is Nothing OrElse dt.Rows.Count = 0, 0, SL.__DB.__A_Integer(dt.Rows(0)(0)))
+        If IdAplicacion > 0 Then Aplicacion = dt.Rows(0)(1).ToString
         LeerPerfilAplicacion()
         BorrarCache()
         Return True
     End Function
 
-    ''' <summary>The same signed-in user for another application.</summary>
+    ''' <summary>
+    ''' The same signed-in user for another application, with that application's settings
+    ''' (&lt;App&gt;_&lt;Entorno&gt;.ini beside this one's) and so its own databases.
+    ''' </summary>
     Public Function Clonar(aplicacion_ As String) As __Identificacion
         Dim c As __Identificacion = DirectCast(MemberwiseClone(), __Identificacion)
+        If _config IsNot Nothing Then c._config = New StrConfig.__Config(aplicacion_, _config.Env, _config.ArchivoSQL, IO.Path.GetDirectoryName(_config.Archivo))
         c._cachePermisos = New Dictionary(Of String, DataTable)(StringComparer.OrdinalIgnoreCase)
         c._permisosEntidades = Nothing
         c.CambiarAplicacion(aplicacion_)

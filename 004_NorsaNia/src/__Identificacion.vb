@@ -57,7 +57,7 @@ Partial Public Class __Identificacion
 
     Private ReadOnly _db As SW.__DB
     Private ReadOnly _d As EvdebexIdentificacion__OLD
-    Private ReadOnly _config As StrConfig.__Config
+    Private _config As StrConfig.__Config
     Private ReadOnly _usuario As New EvdebexUsuario
     Private _perfil As String = ""
     Private _idPerfil As Integer

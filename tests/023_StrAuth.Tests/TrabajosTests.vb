@@ -39,6 +39,32 @@ Public Class TrabajosTests
         End Using
     End Sub
 
+    ' Each application's button opens its session on its own settings (ValroLio_PRO.ini,
+    ' StrTrazabilidad_PRO.ini): ValroLio's Jornadas lists the workdays of its database; CalriRia's
+    ' button (its AssemblyName StrTrazabilidad) shows CalriRia's branches.
+    <Fact>
+    Public Sub BotonesDeAplicacion_CadaUnaEnSuBaseDeDatos()
+        Using b As New Base
+            IO.File.Delete(IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), "ValroLio.db"))
+            Dim v As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=ValroLio", "ValroLio")
+            v.EjecutarSql("CREATE TABLE RH_JORNADAS (IdJornada int, Empleado varchar(20), Fecha datetime)", False)
+            v.EjecutarSql("INSERT INTO RH_JORNADAS (IdJornada, Empleado, Fecha) VALUES (1, 'E001', '2026-12-14'), (2, 'E002', '2026-12-14')", False)
+            v.Conexion.Close()
+            Dim f = b.Principal()
+            Dim apps = CType(Miembro(f, "RPG_Aplicaciones"), DevExpress.XtraBars.Ribbon.RibbonPageGroup)
+            apps.ItemLinks(1).Item.PerformClick()
+            Pausa()
+            Assert.Equal("ValroLio", Acordeon(f).Auth.DB.Info.Database)
+            Acordeon(f).Auth.LanzarFormulario(b.IdRama("Jornadas"))
+            Pausa()
+            Assert.Equal(2, Filas(f.MdiChildren.Single(Function(c) c.Text = "Jornadas")))
+            apps.ItemLinks(2).Item.PerformClick()
+            Pausa()
+            Assert.Equal("CalriRia|Empresa1", Acordeon(f).Auth.Aplicacion & "|" & Acordeon(f).Auth.DB.Info.Database)
+            Assert.Equal("Principal|  Articulos", Menu(Acordeon(f)))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RamaSql_MuestraElListadoYQuedaAuditada()
         Using b As New Base
