@@ -179,6 +179,7 @@ Public Class __Conexion
                 _log = New DorraLor.__Log(Db(BasesDeDatos.Logs))
                 _log.TablaLog = _tablaLogMaestros
             End If
+            If _log IsNot Nothing AndAlso _identificacion IsNot Nothing Then _log.Usuario = _identificacion.Usuario.Codigo
             Return _log
         End Get
     End Property

@@ -16,6 +16,11 @@ Public Class __Log
     ''' </summary>
     Public Property StrDB As SW.__DB
 
+    ''' <summary>
+    ''' The signed-in user, written as USUARIO when Registrar is given none (the SQL window's runs)
+    ''' </summary>
+    Public Property Usuario As String = ""
+
 
     ''' <summary>
     ''' Set after the first failed insert, so the structure check and retry in Registrar happen at
@@ -118,6 +123,7 @@ Public Class __Log
 
         If StrDB.Conectar Then
 
+            If Usuario = "" Then Usuario = Me.Usuario
             Dim maquina As String = My.Computer.Name
             ' Cut to 50 characters to fit MAQUINA's VARCHAR(50).
             If maquina.Length > 50 Then

@@ -14,6 +14,8 @@ CREATE TABLE D_Diccionarios (
 
 -- Also the log of the masters' and documents' changes (__Conexion's log table: one row a change).
 CREATE TABLE G_Maestros (
+    -- The audit log's entry number (DorraLor.__Log writes FECHA ... OBSERVACION, its window lists newest first).
+    CODIGO int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Maestro varchar(30),
     Sistema bit,
     Crear int,
