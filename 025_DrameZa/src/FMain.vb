@@ -88,6 +88,8 @@ Partial Public Class FMain
                     If InStr(unP, "-I:") > 0 Then
                         'Inicio informe
                         sP1 = unP.Replace("-I:", "").Trim
+                        ' The designer opens it when no print mode ends the program first.
+                        _InformeInicial = sP1
                     End If
                     If InStr(unP, "-C:") > 0 Then
                         'Condición de impresión

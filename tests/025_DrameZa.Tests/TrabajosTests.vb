@@ -69,6 +69,28 @@ Public Class TrabajosTests
         End Using
     End Sub
 
+    ' DrameZa -I:CLI (its help: "Inicia el informe indicado") opens the designer on report CLI.
+    <Fact>
+    Public Sub Inicio_MenosIAbreElInformeEnElDisenador()
+        Using b As New Base
+            Const bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+            Dim programa = GetType(FMain).Assembly
+            programa.GetType("DrameZa.ModGlobal").GetField("Gl_Configuracion", bf).SetValue(Nothing, "server=.;database=" & b.Db.Info.Database)
+            Dim app = programa.GetType("DrameZa.My.MyProject").GetProperty("Application", bf).GetValue(Nothing)
+            Dim linea = GetType(Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", bf)
+            linea.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)({"-I:CLI"}))
+            Try
+                Using f As New FMain
+                    f.Show()
+                    Dim inf = CType(GetType(FMain).GetField("Infor", bf).GetValue(f), __Informe)
+                    Assert.Equal("CLI", inf?.Informe)
+                End Using
+            Finally
+                linea.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}))
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Xml_ExportaEImportaConOtroCodigo()
         Using b As New Base
