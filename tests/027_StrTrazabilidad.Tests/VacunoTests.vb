@@ -114,8 +114,8 @@ Public Class VacunoTests
         End Using
     End Sub
 
-    ' A lot of farmer G3x (of type GAN) dated today in the given state, with two animals of article G3A (crotal
-    ' ES3x00000001/2) weighed 312.5 and 298 kg at 4.5 a kg, slaughtered today when in slaughter.
+    ' A lot of farmer G5x (of type GAN) dated today in the given state, with two animals of article G3A (crotal
+    ' ES5x00000001/2) weighed 312.5 and 298 kg at 4.5 a kg, slaughtered today when in slaughter.
     Private Shared Function Lote(b As Base027, tercero As String, estado As String) As String
         b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='GAN'")
         b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('GAN', 'Ganaderos', 'P')")
@@ -138,7 +138,7 @@ Public Class VacunoTests
     Public Sub Razas_DosNuevasEnSuMaestro_SeListanYLasLlevaUnAnimal()
         Using b As New Base027
             b.Sql("DELETE FROM MV_Razas WHERE Raza IN ('G3AV', 'G3RG')")
-            Dim id = Lote(b, "G35", "P")
+            Dim id = Lote(b, "G55", "P")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "MatVRazasMenuItem"))
             Base027.Pausa(600)
@@ -183,7 +183,7 @@ Public Class VacunoTests
             b.Sql("INSERT INTO MV_LiquidacionLinea (Tipo, Codigo, Nombre, Orden, Precio, TipoPrecio, TipoFra, TipoAgrupacion) VALUES ('G3L', 'L1', 'Canales', 1, 0, 0, 'C', 'Articulo')")
             b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='FP' AND SERIE='LC'")
             b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('FP', 'EMP1', '01', '" & Today.Year & "', 'LC', 0)")
-            Dim id = Lote(b, "G36", "D")
+            Dim id = Lote(b, "G56", "D")
             Dim marcas As New List(Of String)
             Dim marca = Sub(p As Form) marcas.Add(DirectCast(Base027.Ctl(p, "ChGenerarCompraAnimales"), CheckBox).Checked & "|" & DirectCast(Base027.Ctl(p, "ChMaquila"), CheckBox).Checked)
             b.Dialogos.Respuesta = DialogResult.Yes
@@ -212,7 +212,7 @@ Public Class VacunoTests
     <Fact>
     Public Sub FichaAnimal_HigadoDecomisado_SeGuardaYSeVe()
         Using b As New Base027
-            Dim id = Lote(b, "G37", "P")
+            Dim id = Lote(b, "G57", "P")
             b.Dialogos.Acciones("FMatVPartidaLinea") = Sub(l)
                                                            DirectCast(Base027.Ctl(l, "ChHigado"), DevExpress.XtraEditors.CheckEdit).Checked = True
                                                            Base027.Llamar(l, "FMatVPartidaLinea_KeyDown", l, New KeyEventArgs(Keys.F3))
@@ -235,11 +235,11 @@ Public Class VacunoTests
     <Fact>
     Public Sub InfoGanaderos_LosAnimalesDeHoy_ConSusColumnasYValores()
         Using b As New Base027
-            Dim id = Lote(b, "G38", "E")
+            Dim id = Lote(b, "G58", "E")
             Dim filas = "", alto = False
             b.Dialogos.Acciones("FInfoGanaderos") = Sub(f)
                                                         Dim v = DirectCast(Base027.Ctl(f, "GridView2"), DevExpress.XtraGrid.Views.Grid.GridView)
-                                                        filas = String.Join(",", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetRowCellValue(i, "Crotal") & ":" & v.GetRowCellValue(i, "Nombre")).Where(Function(t) t.StartsWith("ES38")))
+                                                        filas = String.Join(",", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetRowCellValue(i, "Crotal") & ":" & v.GetRowCellValue(i, "Nombre")).Where(Function(t) t.StartsWith("ES58")))
                                                         Dim g = Ctrl(f, "GridPte").Controls.OfType(Of DataGridView).Single
                                                         alto = g.Rows.Count > 0 AndAlso g.Rows(0).Height > v.Appearance.Row.Font.Height AndAlso g.ColumnHeadersHeight > v.Appearance.HeaderPanel.Font.Height
                                                         f.Close()
@@ -247,7 +247,7 @@ Public Class VacunoTests
             StrTrazabilidad.StrT.Doc.MatV.PantallaInfoGanaderos()
             b.Sql("UPDATE MV_PartidasLin SET FechaMatanza='2000-01-01' WHERE Id=" & id)
             b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE Id=" & id)
-            Assert.Equal("ES3800000002:Canal vacuno,ES3800000001:Canal vacuno", filas)
+            Assert.Equal("ES5800000002:Canal vacuno,ES5800000001:Canal vacuno", filas)
             Assert.True(alto)
         End Using
     End Sub
