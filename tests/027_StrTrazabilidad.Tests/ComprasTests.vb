@@ -96,7 +96,8 @@ Public Class ComprasTests
     End Sub
 
     ' FMain's Compras › Pedidos › Nuevo pedido for PC1 in series A: "Líneas del documento" saves
-    ' the header, then two lines typed in the grid's new row (article, kg ordered, price), saved.
+    ' the header, then two lines typed in the grid's new row (article, kg ordered, price), saved
+    ' with the currency's rate, which the second save of the header writes back.
     <Fact>
     Public Sub NuevoPedido_DosLineasTecleadasEnLaRejilla_SeGraban()
         Using b As New Base027
@@ -125,6 +126,7 @@ Public Class ComprasTests
             Base027.Clic(Base027.Ctl(m, "NuevoPedidoToolStripMenuItem"))
             Dim lin = b.Valor("SELECT GROUP_CONCAT(L.COD_ARTICULO || ':' || L.CONCEPTO || ':' || L.KGS || ':' || L.PRECIO_DIV, ' ') FROM TB_ALBC_LIN L JOIN TB_ALBC_CAB C ON C.COD_PEDIDO=L.COD_PEDIDO WHERE C.COD_TERCERO='PC1'")
             Assert.True(lin = "LPC1:Lomo pedido:10:4 LPC2:Panceta pedido:5:6", lin & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("1", b.Valor("SELECT CAST(CAMBIO_EUR AS int) FROM TB_ALBC_CAB WHERE COD_TERCERO='PC1'"))
         End Using
     End Sub
 

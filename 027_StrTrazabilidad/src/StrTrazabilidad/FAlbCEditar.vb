@@ -113,6 +113,10 @@ Partial Friend Class FAlbCEditar
         TFechaEntrega.Text = Format(_ST.Core.Fecha, "d")
         If TTercero.Text <> "" Then _ClEvT.ColocaTercero(False)
         If CoDivisa.SelectedIndex < 0 AndAlso CoDivisa.Items.Count > 0 Then CoDivisa.SelectedIndex = 0
+        ' The currency's rates, as RellenaPedido shows a saved document's: each save writes them back.
+        Dim cambioEur As Double
+        LCambio_0.Text = Format(_ST.Core.Sistema.Monedas.DimeCambioPTS(CoDivisa.Text.VCad(""), cambioEur), "")
+        LCambio_1.Text = Format(cambioEur, "")
         RellenaLineas()
         PermitirDatos()
       Else
