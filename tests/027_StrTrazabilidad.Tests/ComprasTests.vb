@@ -102,7 +102,7 @@ Public Class ComprasTests
     Public Sub NuevoPedido_DosLineasTecleadasEnLaRejilla_SeGraban()
         Using b As New Base027
             Datos(b)
-            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'A', 'EMP1', '01', '9999', 40, 0, 1)")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'A', 'EMP1', '01', '9999', 460, 0, 1)")
             b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('LPC1','LPC2')")
             b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('LPC1', 'Lomo pedido', 0), ('LPC2', 'Panceta pedido', 0)")
             Dim m = b.Mostrar(New LorvaRa.FMain)

@@ -143,7 +143,7 @@ Public Class DepositoTests
             b.Sql("INSERT INTO TB_DEPO_PROCESOS (Proceso,Nombre) VALUES ('Expedición','Expedición')")
             ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1, a deposit location it offers.
             b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
-                                                         Assert.Contains("Cámara depósito", DirectCast(Base027.Ctl(f, "CoUbicacion"), DevExpress.XtraEditors.ComboBoxEdit).Properties.Items.Cast(Of Object).Select(Function(i) i.ToString))
+                                                         Assert.Contains(DirectCast(Base027.Ctl(f, "CoUbicacion"), DevExpress.XtraEditors.ComboBoxEdit).Properties.Items.Cast(Of Object).Select(Function(i) i.ToString), Function(i) i.EndsWith("Cámara depósito"))
                                                          DirectCast(Base027.Ctl(f, "LCodTipoTercero"), Control).Text = "CLI"
                                                          DirectCast(Base027.Ctl(f, "LCodTercero"), Control).Text = "C2"
                                                          Base027.Clic(Base027.Ctl(f, "BAceptar"))

@@ -59,7 +59,7 @@ Public Class ExpedicionTests
             Dim f = Pedido(b, {"AX1", "2", "10"})
             Dim cod = f._CodigoPedido
             Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
-            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='EXD1'")
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='EXD1' OR COD_PEDIDO_VENTA='" & cod & "'")
             b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, Destino, COD_PEDIDO_VENTA, LIN_PEDIDO) VALUES ('EXD1', 'AX1', 10, 0, 'Expedicion', '" & cod & "', 1)")
             Base027.Clic(Base027.Ctl(f, "TSB_Detalle1RehacerLista"))
             Dim v = DirectCast(DirectCast(Base027.Ctl(f, "GridDetalle"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
