@@ -4,6 +4,28 @@ Imports System.IO
 Public Class TrabajosTests
 
     <Fact>
+    Public Sub Tablas_EditarAbreLaFichaDeLaTabla()
+        ' The edit window reads its icons from the Images folder that the program's build leaves beside it.
+        Dim raiz = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+        Assert.True(Directory.Exists(Path.Combine(raiz, "025_DrameZa", "src", "bin", "Debug", "Images")))
+        Directory.CreateDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Images"))
+        Using b As New Base
+            b.Fila("ZI_TABLAS", {"INFORME", "TABLA", "ALIAS"}, {"CLI", "CLIENTES", "C"})
+            Using f As New FTablas(New __Informe(b.Db, "CLI", "", Nothing, False), FTablas.Acciones.Tablas)
+                f.Show()
+                Dim abierta = ""
+                Base.Cuando("FEdicion", Sub(e)
+                                            abierta = e.Text
+                                            e.DialogResult = DialogResult.Cancel
+                                        End Sub)
+                Base.Controles(f).OfType(Of ListView).Single.Items(0).Selected = True
+                Base.Controles(f).OfType(Of Button).Single(Function(c) c.Name = "BEditar").PerformClick()
+                Assert.Equal("Edición de registro:Tablas", abierta)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Diseno_LeeSeccionesYObjetosYMueveUnObjeto()
         Using b As New Base
             Dim inf As New __Informe(b.Db, "CLI", "", Nothing, False)
@@ -134,6 +156,28 @@ Public Class TrabajosTests
             ci.ImprimeDocumentos(New ControlImpresion.ConfiguracionImpresion With {.GenerarPdf = True, .ArchivoPdf = archivo, .EnviarMailPdf = True})
             Dim eml As String = File.ReadAllText(Directory.GetFiles(carpeta, "*.eml").Single)
             Assert.Contains("filename=" & Path.GetFileName(archivo), eml)
+        End Using
+    End Sub
+
+    ' DrameZa -I:CLI (its help: "Inicia el informe indicado") opens the designer on report CLI.
+    <Fact>
+    Public Sub Inicio_MenosIAbreElInformeEnElDisenador()
+        Using b As New Base
+            Const bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+            Dim programa = GetType(FMain).Assembly
+            programa.GetType("DrameZa.ModGlobal").GetField("Gl_Configuracion", bf).SetValue(Nothing, "server=.;database=" & b.Db.Info.Database)
+            Dim app = programa.GetType("DrameZa.My.MyProject").GetProperty("Application", bf).GetValue(Nothing)
+            Dim linea = GetType(Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", bf)
+            linea.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)({"-I:CLI"}))
+            Try
+                Using f As New FMain
+                    f.Show()
+                    Dim inf = CType(GetType(FMain).GetField("Infor", bf).GetValue(f), __Informe)
+                    Assert.Equal("CLI", inf?.Informe)
+                End Using
+            Finally
+                linea.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}))
+            End Try
         End Using
     End Sub
 

@@ -110,7 +110,7 @@ CREATE TABLE ARTICULOS (
     ETI_TEXTO_20 varchar(100),
     PESO_MEDIO decimal(18,4),
     EXP_PESO_MAX decimal(18,4),
-    TIPO_PRECIO varchar(20),
+    TIPO_PRECIO int DEFAULT 0,
     TipoIvaCompra varchar(20),
     TIPO_ALMACEN varchar(20),
     UD_FACT varchar(12),
@@ -330,6 +330,7 @@ CREATE TABLE ContratosLin (
     FechaAnulacion datetime,
     Observacion text,
     PrecioMon decimal(18,4),
+    PrecioEur decimal(18,4),
     PDto1 decimal(18,4),
     PDto2 decimal(18,4),
     PDto3 decimal(18,4),
@@ -339,8 +340,10 @@ CREATE TABLE ContratosLin (
     Concepto varchar(100),
     Descripcion varchar(100),
     CantidadEstimada decimal(18,4),
-    UdPrecio decimal(18,4),
+    UdPrecio varchar(20),
+    PrecioNetoMon decimal(18,4),
     PrecioNetoEur decimal(18,4),
+    ImporteMon decimal(18,4),
     ImporteEur decimal(18,4),
     IdRen int,
     Periodo varchar(50),
@@ -365,6 +368,7 @@ CREATE TABLE ContratosRenova (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
+    IdContrato int,
     VigenteHasta datetime,
     VigenteDesde datetime
 );
@@ -2244,7 +2248,7 @@ CREATE TABLE TbArtGruposElem (
 
 CREATE TABLE TbControlTiempos (
     FechaFin datetime,
-    ID int,
+    ID bigint,
     FechaInicio datetime,
     CreadoPuesto varchar(50),
     Horas decimal(18,4),
@@ -2305,7 +2309,7 @@ CREATE TABLE TbSqlActualizacion (
     CODIGO varchar(20),
     FechaEjecucion datetime,
     DESCRIPCION varchar(100),
-    InstruccionSql varchar(50)
+    InstruccionSql text
 );
 
 CREATE TABLE TbTareas (
@@ -2711,8 +2715,8 @@ CREATE TABLE TB_ARCHIVOS_EXP (
     Nombre varchar(100),
     Tipo varchar(20),
     CAMPOS1 text,
-    tablas varchar(50),
-    RELACION varchar(50),
+    tablas text,
+    RELACION text,
     Orden int,
     CAMPOS_INDICE text,
     LONGITUDES varchar(50),
@@ -3114,7 +3118,10 @@ CREATE TABLE TB_CABFACTC (
     USUARIO_CONTA varchar(20),
     -- Who sent the invoice by e-mail and when (Doc.Fra.EnviarPorEmail, FFrasLista's Enviar por email).
     EmailUsuario varchar(100),
-    EmailFecha datetime
+    EmailFecha datetime,
+    -- The purchase contract the invoice follows and its annulment (the contract's Seguimiento tab).
+    IdContrato int,
+    FechaAnulacion datetime
 );
 
 CREATE TABLE TB_CABLIQ (
@@ -3955,7 +3962,7 @@ CREATE TABLE TB_ETIQUETAS (
     FechaAnulacion datetime,
     Observacion text,
     archivo varchar(100),
-    Contenido varchar(50),
+    Contenido text,
     UltimoUso datetime,
     TipoEtiquetadora varchar(20),
     CH_PRINCIPAL bit,
@@ -4829,7 +4836,9 @@ CREATE TABLE TB_PEDIDOS (
     TOTAL_PTS decimal(18,4),
     TOTAL_KG_SERV decimal(18,4),
     -- The customer's risk check sums the closed notes not yet passed to the fiscal books by this flag (AlbVCampoRiesgo's default).
-    CH_EXP_SIGES bit
+    CH_EXP_SIGES bit,
+    -- The sales contract the order follows (the contract's documents and Seguimiento tab).
+    IdContrato int
 );
 
 CREATE TABLE TB_PED_ENVASES (
@@ -5681,9 +5690,9 @@ CREATE TABLE TB_TRASPASOS (
 CREATE TABLE TB_TRASPASO_LIN (
     CODIGO varchar(20),
     LINEA int,
-    SQL1 varchar(255),
-    SQL2 varchar(255),
-    SQL3 varchar(255),
+    SQL1 text,
+    SQL2 text,
+    SQL3 text,
     CAMPO_ORIGEN varchar(50),
     TABLA_DESTINO varchar(50),
     CAMPO_DESTINO varchar(50),
@@ -5926,11 +5935,11 @@ CREATE TABLE ZE_EXPORT_CAB (
     Nombre varchar(100),
     ARCHIVO varchar(100),
     CONDICION text,
-    EJECUTAR_SQL1_OK varchar(50),
-    EJECUTAR_SQL2_OK varchar(50),
-    EJECUTAR_SQL3_OK varchar(50),
-    EJECUTAR_SQL1_KO varchar(50),
-    EJECUTAR_SQL2_KO varchar(50),
+    EJECUTAR_SQL1_OK text,
+    EJECUTAR_SQL2_OK text,
+    EJECUTAR_SQL3_OK text,
+    EJECUTAR_SQL1_KO text,
+    EJECUTAR_SQL2_KO text,
     MENSAJE_OK varchar(100),
     MENSAJE_KO varchar(100),
     SEP_DECIMAL varchar(50),
@@ -6009,11 +6018,11 @@ CREATE TABLE ZE_EXPORT_SECC (
     CAMPOS1 text,
     CAMPOS2 text,
     CAMPOS3 text,
-    TABLAS varchar(50),
-    RELACION varchar(50),
+    TABLAS text,
+    RELACION text,
     CONDICION text,
-    AGRUPACION varchar(50),
-    ORDENACION varchar(50),
+    AGRUPACION text,
+    ORDENACION text,
     TIPO_DATOS varchar(20),
     SALTO_LINEA varchar(50),
     SEPARADOR_CAMPOS varchar(50),

@@ -102,8 +102,6 @@ Partial Friend Class FAlbCEditar
       _ST.Core.Empresa.Almacen.Almacenes.WinRellenaCombo(SL_Almacen, "{OmitirAnulados}", "{CampoNombre}", False, "", "", False)
       _ClEvT = New CalriRia.__Core.__Empresa.__Terceros.__EventosTercero(_ST.Core)
       _ClEvT.AsignarEventos(True, "P", BTipoTercero, LTipoTercero, BTercero, TTercero, BCentro, TCentro, If(_EsNuevo, CoTipoOperacion, Nothing), Nothing, LTercero, LCentro, BLineas, TSL_Info, ImBloqueo)
-      ' Lines are typed in the grid's new row (the lines' loops leave that last row out).
-      StrGrLineas.StrGr.AllowUserToAddRows = True
       AddHandler StrGrLineas.StrGr.CellBeginEdit, AddressOf DataGrLineas_CellBeginEdit
       AddHandler StrGrLineas.StrGr.CellEnter, AddressOf DataGrLineas_CellEnter
       AddHandler StrGrLineas.StrGr.CellMouseDown, AddressOf DataGrLineas_CellMouseDown
@@ -115,6 +113,10 @@ Partial Friend Class FAlbCEditar
         TFechaEntrega.Text = Format(_ST.Core.Fecha, "d")
         If TTercero.Text <> "" Then _ClEvT.ColocaTercero(False)
         If CoDivisa.SelectedIndex < 0 AndAlso CoDivisa.Items.Count > 0 Then CoDivisa.SelectedIndex = 0
+        ' The currency's rates, as RellenaPedido shows a saved document's: each save writes them back.
+        Dim cambioEur As Double
+        LCambio_0.Text = Format(_ST.Core.Sistema.Monedas.DimeCambioPTS(CoDivisa.Text.VCad(""), cambioEur), "")
+        LCambio_1.Text = Format(cambioEur, "")
         RellenaLineas()
         PermitirDatos()
       Else
