@@ -213,25 +213,25 @@ Public Class BotonesVariosTests
     <Fact>
     Public Sub ControlTiempos_NuevoRegistro_SaleEnLaLista()
         Using b As New Base027
-            b.Sql("DELETE FROM TbControlTiempos WHERE Operario='H56O'")
-            b.Sql("DELETE FROM TbControlTiemposOperaciones WHERE tarea='H56T'")
-            b.Sql("INSERT INTO TbControlTiemposOperaciones (tarea, DESCRIPCION, Orden) VALUES ('H56T', 'Limpieza h56', 1)")
-            b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL='H56O'")
-            b.Sql("INSERT INTO PERSONAL (COD_PERSONAL, Cod_Pesonal, Nombre, CH_OPERARIO) VALUES ('H56O', 'H56O', 'Operario h56', 1)")
+            b.Sql("DELETE FROM TbControlTiempos WHERE Operario='W56O'")
+            b.Sql("DELETE FROM TbControlTiemposOperaciones WHERE tarea='W56T'")
+            b.Sql("INSERT INTO TbControlTiemposOperaciones (tarea, DESCRIPCION, Orden) VALUES ('W56T', 'Limpieza', 1)")
+            b.Sql("DELETE FROM PERSONAL WHERE COD_PERSONAL='W56O'")
+            b.Sql("INSERT INTO PERSONAL (COD_PERSONAL, Cod_Pesonal, Nombre, CH_OPERARIO) VALUES ('W56O', 'W56O', 'Operario', 1)")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "ControlDeTiemposToolStripMenuItem"))
             Dim c = Base027.Abierto("FControlTiempos")
             b.Dialogos.Acciones("FControlTiemposRegistro") = Sub(r)
-                                                                 SW.Form.Control.Combo.Situar(Base027.Ctl(r, "CoOperacion"), "H56T")
-                                                                 SW.Form.Control.Combo.Situar(Base027.Ctl(r, "CoOperario"), "H56O")
+                                                                 SW.Form.Control.Combo.Situar(Base027.Ctl(r, "CoOperacion"), "W56T")
+                                                                 SW.Form.Control.Combo.Situar(Base027.Ctl(r, "CoOperario"), "W56O")
                                                                  Base027.Clic(Base027.Ctl(r, "BAceptar"))
                                                              End Sub
             Base027.Clic(Base027.Ctl(c, "BNuevo"))
-            Dim id = b.Valor("SELECT Id FROM TbControlTiempos WHERE Operario='H56O'")
+            Dim id = b.Valor("SELECT Id FROM TbControlTiempos WHERE Operario='W56O'")
             Assert.Equal(14, id.Length)
             Base027.Clic(Base027.Ctl(c, "BListar"))
             Dim fila = DirectCast(Base027.Ctl(c, "LV"), ListView).Items.Cast(Of ListViewItem).SingleOrDefault(Function(i) i.Text = id)
-            Assert.True(fila IsNot Nothing AndAlso fila.SubItems(2).Text = "H56O", String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(fila IsNot Nothing AndAlso fila.SubItems(2).Text = "W56O", String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

@@ -318,17 +318,17 @@ Public Class ExternosTests
         Using b As New Base027
             Dim ws = DatosPocket(b, "clave")
             Try
-                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('H56P1','H56P2','H56P3')")
-                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, TIPO_PRECIO, CH_POCKET_PC) VALUES ('H56P1', 'Lomo pocket', 'H56F', 0, 1), ('H56P2', 'Chorizo pocket', 'H56F', 1, 1), ('H56P3', 'Paleta', 'H56F', 0, 0)")
-                b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo='H56F'")
-                b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('H56F', 'Cerdo h56')")
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('W56P1','W56P2','W56P3')")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA, TIPO_PRECIO, CH_POCKET_PC) VALUES ('W56P1', 'Lomo pocket', 'W56F', 0, 1), ('W56P2', 'Chorizo pocket', 'W56F', 1, 1), ('W56P3', 'Paleta', 'W56F', 0, 0)")
+                b.Sql("DELETE FROM TB_FAMILIAS WHERE Codigo='W56F'")
+                b.Sql("INSERT INTO TB_FAMILIAS (Codigo, Nombre) VALUES ('W56F', 'Cerdo')")
                 Dim str As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=localhost;database=str", "str")
                 Assert.True(str.Conectar)
                 Dim f = b.Mostrar(New LorvaRa.FPocketPc)
                 DirectCast(Base027.Ctl(f, "RaArtMarcados"), RadioButton).Checked = True
                 Base027.Clic(Base027.Ctl(f, "BArtEnviar"))
-                Assert.Equal("H56P1|Lomo pocket|H56F|0,H56P2|Chorizo pocket|H56F|1", str.DimeValorCampo("SELECT GROUP_CONCAT(A) FROM (SELECT CODIGO + '|' + NOMBRE + '|' + FAMILIA + '|' + CAST(TIPO_PRECIO AS varchar(5)) AS A FROM PocketTArticulos WHERE CODIGO LIKE 'H56%' ORDER BY CODIGO)").ToString)
-                Assert.Equal("Cerdo h56", str.DimeValorCampo("SELECT NOMBRE FROM PocketTFamilias WHERE EMPRESA='EMP1' AND CODIGO='H56F'").ToString)
+                Assert.Equal("W56P1|Lomo pocket|W56F|0,W56P2|Chorizo pocket|W56F|1", str.DimeValorCampo("SELECT GROUP_CONCAT(A) FROM (SELECT CODIGO + '|' + NOMBRE + '|' + FAMILIA + '|' + CAST(TIPO_PRECIO AS varchar(5)) AS A FROM PocketTArticulos WHERE CODIGO LIKE 'W56%' ORDER BY CODIGO)").ToString)
+                Assert.Equal("Cerdo", str.DimeValorCampo("SELECT NOMBRE FROM PocketTFamilias WHERE EMPRESA='EMP1' AND CODIGO='W56F'").ToString)
                 Dim articulos = CInt(str.DimeValorCampo("SELECT COUNT(*) FROM PocketTArticulos"))
                 str.Conexion.Close()
                 Dim info = DirectCast(Base027.Ctl(f, "LInfoTraspaso"), Label).Text

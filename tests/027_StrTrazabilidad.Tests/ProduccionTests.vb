@@ -238,15 +238,15 @@ Public Class ProduccionTests
     <Fact>
     Public Sub PlanProduccion_ListaLasOrdenesConLoProducido()
         Using b As New Base027
-            b.Sql("DELETE FROM P_OrdenProd WHERE OrdenProd='OPH56'")
-            b.Sql("DELETE FROM P_OrdenProdPt WHERE OrdenProd='OPH56'")
-            b.Sql("INSERT INTO P_OrdenProd (OrdenProd, Nombre, Fecha) VALUES ('OPH56', 'Plan lunes', '2026-01-05')")
+            b.Sql("DELETE FROM P_OrdenProd WHERE OrdenProd='OPW56'")
+            b.Sql("DELETE FROM P_OrdenProdPt WHERE OrdenProd='OPW56'")
+            b.Sql("INSERT INTO P_OrdenProd (OrdenProd, Nombre, Fecha) VALUES ('OPW56', 'Plan lunes', '2026-01-05')")
             b.Sql("INSERT INTO P_OrdenProdPt (OrdenProd, Plantilla, Fase, Linea, Detalle, CodArticulo, Cajas, Peso_kg, CajasProd, kgProd) VALUES " &
-                  "('OPH56', 'P', 'F', 1, 'D', 'LOMO', 40, 400, 25, 248.5), ('OPH56', 'P', 'F', 2, 'D', 'PALETA', 10, 120, 10, 121)")
+                  "('OPW56', 'P', 'F', 1, 'D', 'LOMO', 40, 400, 25, 248.5), ('OPW56', 'P', 'F', 2, 'D', 'PALETA', 10, 120, 10, 121)")
             Dim orden As DataRow = Nothing
             b.Dialogos.Acciones("FormProduccion") = Sub(f)
                                                         Dim dt = DirectCast(DirectCast(Base027.Ctl(f, "Grid"), DataGridView).DataSource, DataTable)
-                                                        orden = dt.Select("OrdenProd='OPH56'").SingleOrDefault
+                                                        orden = dt.Select("OrdenProd='OPW56'").SingleOrDefault
                                                         f.Close()
                                                     End Sub
             Dim op = b.Mostrar(New StrTrazabilidad.FrmOperaciones(b.ST.Core))
@@ -263,12 +263,12 @@ Public Class ProduccionTests
         Using b As New Base027
             Dim bascula = Base027.StandIn("BasculaTcp", "5031 8")
             Try
-                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='H56L'")
-                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('H56L', 'Lomo h56', 0)")
-                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion IN ('H56C1','H56C2')")
-                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('H56C1', 'CAMARA 1'), ('H56C2', 'CAMARA 2')")
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W56L'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('W56L', 'Lomo', 0)")
+                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion IN ('W56C1','W56C2')")
+                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('W56C1', 'CAMARA 1'), ('W56C2', 'CAMARA 2')")
                 b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='5600000000001' OR ID_INICIAL='5600000000001'")
-                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, Destino, COD_UBICACION) VALUES ('5600000000001', 'H56L', 20, 0, 1, 'Almacen', 'H56C1')")
+                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, Destino, COD_UBICACION) VALUES ('5600000000001', 'W56L', 20, 0, 1, 'Almacen', 'W56C1')")
                 b.Sql("DELETE FROM P_TiposRegistros WHERE TipoRegistro='CJ'")
                 b.Sql("INSERT INTO P_TiposRegistros (TipoRegistro, Nombre) VALUES ('CJ', 'Caja')")
                 ' The scale's record type, asked as the window starts: Caja.
@@ -277,12 +277,12 @@ Public Class ProduccionTests
                                                                 DirectCast(Base027.Ctl(f, "TId"), TextBox).Text = "5600000000001"
                                                                 Base027.Llamar(f, "CargarId")
                                                                 Base027.Clic(Base027.Ctl(Base027.Ctl(f, "Visor1"), "BPeso"))
-                                                                DirectCast(Base027.Ctl(f, "CoUbicacion"), ComboBox).SelectedValue = "H56C2"
+                                                                DirectCast(Base027.Ctl(f, "CoUbicacion"), ComboBox).SelectedValue = "W56C2"
                                                                 Base027.Clic(Base027.Ctl(f, "BGrabar"))
                                                                 f.Close()
                                                             End Sub
                 StrTrazabilidad.StrT.Operaciones.DividirElementos()
-                Assert.Equal("H56C2|H56C2", b.Valor("SELECT COD_UBICACION + '|' + DestinoDetalle FROM ELEM_RECEPCION WHERE ID_INICIAL='5600000000001'"))
+                Assert.Equal("W56C2|W56C2", b.Valor("SELECT COD_UBICACION + '|' + DestinoDetalle FROM ELEM_RECEPCION WHERE ID_INICIAL='5600000000001'"))
             Finally
                 Base027.Parar(bascula)
             End Try
