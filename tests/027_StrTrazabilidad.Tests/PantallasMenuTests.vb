@@ -231,6 +231,7 @@ Public Class PantallasMenuTests
                                             e.Close()
                                         End Sub, Sub() Base027.Clic(Base027.Ctl(m, "ComprasPedNuevo")))
             Assert.Equal(0.92, SL.__DB.__A_Double(b.ST.DbComunes.DimeValorCampo("SELECT CambioEur FROM T_Monedas WHERE Moneda='USX'")), 3)
+            b.ST.DbComunes.EjecutarSql("DELETE FROM T_Monedas WHERE Moneda='USX'", False)
 
             Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
             b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO='PR31'")
