@@ -23,6 +23,7 @@ Public Class VacunoTests
                 b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('GAN', 'Ganaderos', 'P')")
                 b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='G33'")
                 b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE) VALUES ('G33', 'Ganadero 33')")
+                b.Sql("UPDATE MV_PartidasLin SET FechaClasificacion='2000-01-01' WHERE FechaClasificacion IS NULL")
                 b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='MP'")
                 b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('MP', 'EMP1', '01', '" & Today.Year & "', 'MV', 0)")
                 Dim n As Integer = 0
@@ -70,7 +71,7 @@ Public Class VacunoTests
                         f.Close()
                     End Sub
                 StrTrazabilidad.StrT.Doc.MatV.Clasificacion.PantallaClasificacion(Nothing)
-                                Assert.Equal({"ES330000001", "ES330000002"}, {cargado, siguiente})
+                Assert.Equal({"ES330000001", "ES330000002"}, {cargado, siguiente})
                 Assert.Equal("R3|312.5", b.Valor("SELECT Clasificacion || '|' || PesoBruto FROM MV_PartidasLin WHERE FechaClasificacion IS NOT NULL AND Id=" & id))
 
                 ' The romaneo of the lot lists both animals, the graded one with its weight.
@@ -87,6 +88,7 @@ Public Class VacunoTests
                 Assert.Equal(2, filas.Count)
                 Assert.Contains(filas, Function(f) f.StartsWith("ES330000001|R3|312.5"))
             Finally
+                b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE CodTercero='G33'")
                 Base027.Parar(bascula)
             End Try
         End Using
