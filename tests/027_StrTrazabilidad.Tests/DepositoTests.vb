@@ -94,7 +94,8 @@ Public Class DepositoTests
                                               End Sub
                 Dim pesar As Action(Of Form) = Nothing
                 pesar = Sub(p)
-                            If Not tipoElegido Then
+                            ' Until the screen has started (its record type and label asked, its states listed).
+                            If Not tipoElegido OrElse DirectCast(Base027.Ctl(p, "CoEstado"), ComboBox).Items.Count = 0 Then
                                 b.Dialogos.Acciones("FOpPesaje") = pesar
                                 Return
                             End If

@@ -86,6 +86,7 @@ Public Class EnlacesMatanza2Tests
             b.Sql("INSERT INTO ZI_OBJETOS (INFORME, SECCION, OBJETO, ORDEN, TIPO, VALOR, X1, Y1, X2, Y2) VALUES ('MVP36', 1, 1, 1, 'C', 'GUIA', 1, 0, 0, 0)")
             b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MV_Partida_FmtImpr'")
             b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MV_Partida_FmtImpr', 'MVP36', '*', '*', '*')")
+            b.ST.Core.IniciarParametros = True
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatVPartidas") =
                 Sub(lista)
