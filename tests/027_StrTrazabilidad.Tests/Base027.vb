@@ -181,6 +181,10 @@ Public Class Base027
             Catch
             End Try
         Next
+        ' The fonts of the windows the test left are freed now, while nothing else draws: libgdiplus
+        ' frees a font on the finalizer thread unsafely beside one being made on this thread.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 
 End Class
