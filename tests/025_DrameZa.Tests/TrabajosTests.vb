@@ -78,10 +78,11 @@ Public Class TrabajosTests
             Dim ci As New ControlImpresion(b.Db)
             ci.NuevoDocumento("CLI", "COD='C9'")
             ci.ImprimeDocumentos(New ControlImpresion.ConfiguracionImpresion With {.MostrarEstado = False})
-            ' The words of the PDF the CUPS-PDF printer writes for this print.
+            ' The words of the PDF the CUPS-PDF printer writes for this print (in a folder it makes with its first job).
+            Dim carpeta = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
             Dim palabras As New List(Of String)
             For i = 1 To 150
-                For Each pdf In Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*.pdf").Where(Function(a) File.GetLastWriteTime(a) >= desde)
+                For Each pdf In If(Directory.Exists(carpeta), Directory.GetFiles(carpeta, "*.pdf"), {}).Where(Function(a) File.GetLastWriteTime(a) >= desde)
                     Try
                         Using d = UglyToad.PdfPig.PdfDocument.Open(pdf)
                             Dim p = d.GetPages.SelectMany(Function(x) x.GetWords).Select(Function(w) w.Text).ToList

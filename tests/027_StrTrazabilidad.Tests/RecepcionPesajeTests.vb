@@ -49,20 +49,21 @@ Public Class RecepcionPesajeTests
                                                           DirectCast(Base027.Ctl(f, "CoUbica"), ComboBox).SelectedValue = "W35U"
                                                           Base027.Clic(Base027.Ctl(f, "BSiguiente"))
                                                       End Sub
-                ' The scale's record type, asked while the weighing starts: Pieza. The weighing is done once
-                ' its start has ended.
+                ' The scale's record type, asked while the weighing starts: Pieza.
                 Dim tipoElegido As Boolean
                 b.Dialogos.Acciones("Form") = Sub(w)
                                                   tipoElegido = True
                                                   Base027.Clic(CerradorDialogos.Todos(w).OfType(Of Button).First(Function(x) x.Text.StartsWith("PZ")))
                                               End Sub
-                Dim pesar As Action(Of Form) = Nothing
+                Dim pesar As Action(Of Form) = Nothing, esperas As Integer
                 pesar = Sub(p)
-                    If Not tipoElegido Then
+                    ' Until its start has listed the articles (the scale's start lets other windows run first).
+                    Dim lv = DirectCast(Base027.Ctl(p, "LVArticulos"), ListView)
+                    If Not tipoElegido OrElse (lv.Items.Count = 0 AndAlso esperas < 50) Then
+                        esperas += 1
                         b.Dialogos.Acciones("FOpPesaje") = pesar
                         Return
                     End If
-                    Dim lv = DirectCast(Base027.Ctl(p, "LVArticulos"), ListView)
                     articulos = String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).Where(Function(t) t.StartsWith("W35")))
                     Base027.Ctl(p, "StrEtiquetado1").CodigoEtiqueta = "W35E"
                     destino = SW.Form.Control.Combo.CodigoSeleccionado(Base027.Ctl(p, "CoDetalleDestino"))
