@@ -142,6 +142,9 @@ Public Class DepositoTests
             b.Sql("INSERT INTO UBICACION (Cod_Ubicacion,Nombre,CH_DEPOSITO) VALUES ('U1','Cámara depósito',1)")
             b.Sql("DELETE FROM TB_DEPO_PROCESOS WHERE Proceso='Expedición'")
             b.Sql("INSERT INTO TB_DEPO_PROCESOS (Proceso,Nombre) VALUES ('Expedición','Expedición')")
+            ' The deposit's settings: exits of series DS.
+            b.Sql("DELETE FROM CFG_Deposito")
+            b.Sql("INSERT INTO CFG_Deposito (Empresa,Delegacion,AlbVSalidaSerie) VALUES ('EMP1','01','DS')")
             ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1, a deposit location it offers.
             b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
                                                          Assert.Contains(DirectCast(Base027.Ctl(f, "CoUbicacion"), DevExpress.XtraEditors.ComboBoxEdit).Properties.Items.Cast(Of Object).Select(Function(i) i.ToString), Function(i) i.EndsWith("Cámara depósito"))
@@ -160,6 +163,18 @@ Public Class DepositoTests
             Dim salida = b.Valor("SELECT MAX(COD_DEPO_S) FROM TB_DEPO_ELEM WHERE COD_DEPO_E='" & cod & "'")
             Assert.Equal("-800", b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & salida & "'"))
             Assert.NotEqual("", b.Valor("SELECT FECHA_FIN FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+            ' Depósito › Lista de documentos: the entry and the exit (a code the program made), with their lines.
+            Dim codigos As New List(Of String)
+            b.Dialogos.Acciones("FDepoDoc") = Sub(f)
+                                                  For Each g In {"GridView1", "GridView2"}
+                                                      Dim gv = DirectCast(Base027.Ctl(f, g), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                      codigos.AddRange(Enumerable.Range(0, gv.RowCount).Select(Function(i) g & ":" & gv.GetDataRow(i)("COD_DEPO").ToString))
+                                                  Next
+                                                  f.Close()
+                                              End Sub
+            Doc.Depo.PantallaLista(Nothing)
+            b.Sql("DELETE FROM CFG_Deposito")
+            Assert.True({cod, salida}.All(Function(c) codigos.Contains("GridView1:" & c) AndAlso codigos.Contains("GridView2:" & c)), salida & " / " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

@@ -3581,7 +3581,7 @@ CREATE TABLE TB_DEPO_CAB (
 );
 
 CREATE TABLE TB_DEPO_CONC (
-    COD_DEPO varchar(20),
+    COD_DEPO varchar(22),
     CODIGO varchar(20),
     FACTURADO_HASTA datetime,
     CONCEPTO varchar(100),
@@ -3612,8 +3612,8 @@ CREATE TABLE TB_DEPO_CONC_EVDEBEX (
 
 CREATE TABLE TB_DEPO_ELEM (
     ID varchar(20) NOT NULL,
-    COD_DEPO_E varchar(20),
-    COD_DEPO_S varchar(20),
+    COD_DEPO_E varchar(22),
+    COD_DEPO_S varchar(22),
     MARCADO bit,
     FECHA_SALIDA datetime,
     LINEA_E int,
@@ -3663,7 +3663,7 @@ CREATE TABLE TB_DEPO_ELEM_PROC (
 );
 
 CREATE TABLE TB_DEPO_LIN (
-    COD_DEPO varchar(20),
+    COD_DEPO varchar(22),
     NUM_LINEA int,
     UDS decimal(18,4),
     KGS decimal(18,4),
