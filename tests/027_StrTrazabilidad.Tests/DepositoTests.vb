@@ -183,10 +183,13 @@ Public Class DepositoTests
         Using b As New Base027
             Maestros(b)
             ' Depósito › Datos básicos › Conceptos and Tarifas: storage at 0.10 a kilo for C3.
-            b.Sql("INSERT INTO TB_DEPO_CONC_EVDEBEX (CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG) VALUES ('ALM','Almacenaje','1',0.1)")
+            b.Sql("INSERT INTO TB_DEPO_CONC_EVDEBEX (CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG,CodIva) VALUES ('ALM','Almacenaje','1',0.1,'G')")
+            If b.Valor("SELECT COUNT(*) FROM D_Tipos_Iva WHERE TipIva='G'") = "0" Then b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('G', 'General', 21, 5.2)")
             b.Sql("INSERT INTO TB_DEPO_TARIFA (CODIGO,TIPO_TERCERO,COD_TERCERO,COD_CENTRO,PRECIO_KG,DIVISA) VALUES ('ALM','CLI','C3','1',0.1,'EUR')")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Dim cod = Entrada(b, m, "C3")
+            ' Dated today, so that the invoicing of the entries between two dates takes it.
+            b.Sql("UPDATE TB_DEPO_CAB SET FECHA=" & b.ST.Core.dbE.SQL.A_Fecha(Today) & " WHERE COD_DEPO='" & cod & "'")
             ' INICIAR:DEPO:DOCS, the entry's "Conceptos a facturar": the customer's tariffs copied to it.
             b.Dialogos.Acciones("FDepoDoc") = Sub(f)
                                                   Dim gv = DirectCast(Base027.Ctl(f, "GridView1"), DevExpress.XtraGrid.Views.Grid.GridView)
@@ -199,7 +202,7 @@ Public Class DepositoTests
                                                         f.Close()
                                                     End Sub
             Doc.Depo.PantallaLista(Nothing)
-            Assert.Equal("ALM", b.Valor("SELECT CODIGO FROM TB_DEPO_CONC WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal("ALM|Almacenaje|1|G", b.Valor("SELECT CODIGO || '|' || CONCEPTO || '|' || PERIOCIDAD || '|' || CodIva FROM TB_DEPO_CONC WHERE COD_DEPO='" & cod & "'"))
             ' Depósito › Generación de facturas: customer C3, invoiced today with its balances.
             b.Dialogos.Acciones("FDepoFact") = Sub(f)
                                                    DirectCast(Base027.Ctl(f, "TCliente"), Control).Text = "C3"
@@ -211,8 +214,10 @@ Public Class DepositoTests
                                                End Sub
             Base027.Llamar(m, "GeneraciónDeFacturasToolStripMenuItem_Click", m, EventArgs.Empty)
             Assert.True(b.Valor("SELECT COUNT(*) FROM TB_CABFACT WHERE COD_TERCERO='C3'") = "1", String.Join(vbLf, b.Dialogos.Vistos))
-            ' Storage of the 830 kg gross held (520 + 310), one line an article.
-            Assert.Equal("830", b.Valor("SELECT SUM(L.KG) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='C3' AND L.CODIGO='ALM'"))
+            ' Storage of the 830 kg gross held (520 + 310), one balance line an article.
+            Assert.Equal("830", b.Valor("SELECT SUM(L.KG) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='C3' AND L.CODIGO='ALM' AND COALESCE(L.ALBARAN,'')=''"))
+            ' The entry's charge lines, one an article, named and taxed as the concept.
+            Assert.Equal("2|Almacenaje|G|21", b.Valor("SELECT COUNT(*) || '|' || MIN(L.CONCEPTO) || '|' || MIN(L.CodIva) || '|' || MIN(L.P_IVA) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='C3' AND L.CODIGO='ALM' AND L.ALBARAN='" & cod & "'"))
         End Using
     End Sub
 
