@@ -316,13 +316,70 @@ Public Class VentasTests
             b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='S5'")
             b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE,StockPorSaldos) VALUES ('S5','Chorizo',1)")
             b.Sql("DELETE FROM AL_Movim WHERE CodArticulo='S5'")
-            b.Sql("INSERT INTO AL_Movim (Almacen,Fecha,ID,TipoMov,Documento,CodArticulo,Signo,Unidades,kg,SaldoUnidades,SaldoKg,SaldoImporte) VALUES ('AL5',GETDATE(),1,'IN','5','S5','+',4,20,4,20,60)")
+            b.Sql("INSERT INTO AL_Movim (Almacen,Fecha,TipoMov,Documento,CodArticulo,Signo,Unidades,kg,SaldoUnidades,SaldoKg,SaldoImporte) VALUES ('AL5',GETDATE(),'IN','5','S5','+',4,20,4,20,60)")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "AlmacenPorSaldosMenuItem"))
             Dim w = Base027.Abierto("XF_AlmacenSaldos")
             Dim v = DirectCast(DirectCast(Base027.Ctl(w, "GridControlStock"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
             Dim fila = Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)).FirstOrDefault(Function(r) r(1).ToString = "S5")
             Assert.True(fila IsNot Nothing AndAlso CDbl(fila("SaldoKg")) = 20, String.Join(" / ", b.Dialogos.Vistos))
+            w.Close()
+        End Using
+    End Sub
+
+    ' Mantenimiento › Datos básicos de ALMACENES: a warehouse type and two warehouses made with their
+    ' masters' Nuevo are offered by the purchase document's Almacén combo and Almacén por saldos'
+    ' picker; there Recalcular stock gives the balance of what two purchase notes moved into AL1.
+    <Fact>
+    Public Sub Almacenes_DeSusMaestros_SeOfrecenYDanSaldo()
+        Using b As New Base027
+            b.Sql("DELETE FROM AL_TiposAlmacen") : b.Sql("DELETE FROM AL_Almacenes")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim alta = Sub(menu As String, campos As String())
+                           Base027.Llamar(m, menu, m, EventArgs.Empty)
+                           b.Dialogos.Acciones("FEdicion") = Sub(f)
+                                                                 Dim layout = DirectCast(Base027.Ctl(f, "StrLayout"), NorsaNia.__Layout)
+                                                                 layout.DimeControl(campos(0)).Text = campos(1)
+                                                                 layout.DimeControl("Nombre").Text = campos(2)
+                                                                 If layout.Grabar() Then f.DialogResult = DialogResult.OK
+                                                             End Sub
+                           Base027.Llamar(Base027.Abierto("FMaestro"), "TSB_Nuevo_ItemClick", Nothing, Nothing)
+                       End Sub
+            alta("DatosBasicosAlmacenesTiposMenuItem_Click", {"Tipo", "Saldos", "Por saldos"})
+            alta("DatosBasicosAlmacenesMaestroMenuItem_Click", {"Almacen", "AL1", "Cámara 1"})
+            alta("DatosBasicosAlmacenesMaestroMenuItem_Click", {"Almacen", "AL2", "Cámara 2"})
+            Assert.True(b.Valor("SELECT COUNT(*) FROM AL_TiposAlmacen WHERE Tipo='Saldos'") = "1", String.Join(" / ", b.Dialogos.Vistos))
+            Dim combo As String = ""
+            b.Dialogos.Acciones("FAlbCEditar") = Sub(e)
+                                                     Dim dt = DirectCast(DirectCast(Base027.Ctl(e, "SL_Almacen"), DevExpress.XtraEditors.SearchLookUpEdit).Properties.DataSource, DataTable)
+                                                     combo = String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+                                                     e.Close()
+                                                 End Sub
+            StrTrazabilidad.StrT.Doc.PedC.PantallaNuevo()
+            Assert.Equal("AL1,AL2", combo)
+            ' Two purchase notes of 10 and 5.5 kg of S6 into AL1, their movements where conforming writes them.
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='S6'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE,StockPorSaldos) VALUES ('S6','Salchichón',1)")
+            For Each n In {("W6A", 10.0), ("W6B", 5.5)}
+                b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_PEDIDO='" & n.Item1 & "'") : b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & n.Item1 & "'")
+                b.Sql("INSERT INTO TB_ALBC_CAB (COD_PEDIDO,Almacen,FECHA_ENTREGA) VALUES ('" & n.Item1 & "','AL1',GETDATE())")
+                b.Sql("INSERT INTO TB_ALBC_LIN (COD_PEDIDO,NUM_LINEA,COD_ARTICULO,UD_REAL,KG_REAL,PRECIO_EUR) VALUES ('" & n.Item1 & "',1,'S6',1," & Str(n.Item2) & ",2)")
+                Assert.True(b.ST.Core.Empresa.Almacen.PorSaldos.RegistrarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.AC, n.Item1))
+            Next
+            b.Sql("UPDATE AL_Movim SET SaldoKg=0 WHERE CodArticulo='S6'")
+            ' Almacén › Almacén por saldos: AL1 chosen with the picker, its row recalculated.
+            Base027.Clic(Base027.Ctl(m, "AlmacenPorSaldosMenuItem"))
+            Dim w = Base027.Abierto("XF_AlmacenSaldos")
+            ElegirCodigo(b, "AL1")
+            Base027.Llamar(w, "TAlmacen_ButtonClick", Nothing, Nothing)
+            Assert.Equal("AL1", DirectCast(Base027.Ctl(w, "TAlmacen"), Control).Text)
+            Base027.Llamar(w, "BBI_RehacerLista_ItemClick", Nothing, Nothing)
+            Dim v = DirectCast(DirectCast(Base027.Ctl(w, "GridControlStock"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            v.SelectRow(Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(1).ToString = "S6"))
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Llamar(w, "BBI_Recalcular_ItemClick", Nothing, Nothing)
+            Dim fila = Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)).First(Function(r) r(1).ToString = "S6")
+            Assert.True(fila("Almacen").ToString = "AL1" AndAlso CDbl(fila("SaldoKg")) = 15.5, String.Join(" / ", b.Dialogos.Vistos))
             w.Close()
         End Using
     End Sub

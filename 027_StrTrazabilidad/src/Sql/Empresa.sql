@@ -4,6 +4,18 @@
 -- CFG_Deposito ...) are created by the program's own structure check and are not repeated here.
 -- Plain T-SQL; one statement per ';' at a line end.
 
+CREATE TABLE AL_Almacenes (
+    Almacen varchar(15) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
 CREATE TABLE AL_Inventarios (
     Inventario int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Nombre varchar(100),
@@ -29,7 +41,7 @@ CREATE TABLE AL_InventariosLin (
 CREATE TABLE AL_Movim (
     Fecha datetime,
     Almacen varchar(50),
-    ID int,
+    ID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     CodArticulo varchar(20),
     SaldoUnidades decimal(18,4),
     SaldoKg decimal(18,4),
@@ -48,6 +60,18 @@ CREATE TABLE AL_Movim (
     FechaCrea datetime,
     FechaActualiza datetime,
     UsuarioActualiza varchar(50)
+);
+
+CREATE TABLE AL_TiposAlmacen (
+    Tipo varchar(15) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
 );
 
 CREATE TABLE ARTICULOS (
