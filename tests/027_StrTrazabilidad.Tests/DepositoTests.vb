@@ -142,6 +142,9 @@ Public Class DepositoTests
             b.Sql("INSERT INTO UBICACION (Cod_Ubicacion,Nombre,CH_DEPOSITO) VALUES ('U1','Cámara depósito',1)")
             b.Sql("DELETE FROM TB_DEPO_PROCESOS WHERE Proceso='Expedición'")
             b.Sql("INSERT INTO TB_DEPO_PROCESOS (Proceso,Nombre) VALUES ('Expedición','Expedición')")
+            ' The deposit's settings: exits of series DS.
+            b.Sql("DELETE FROM CFG_Deposito")
+            b.Sql("INSERT INTO CFG_Deposito (Empresa,Delegacion,AlbVSalidaSerie) VALUES ('EMP1','01','DS')")
             ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1, a deposit location it offers.
             b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
                                                          Assert.Contains(DirectCast(Base027.Ctl(f, "CoUbicacion"), DevExpress.XtraEditors.ComboBoxEdit).Properties.Items.Cast(Of Object).Select(Function(i) i.ToString), Function(i) i.EndsWith("Cámara depósito"))
@@ -160,6 +163,18 @@ Public Class DepositoTests
             Dim salida = b.Valor("SELECT MAX(COD_DEPO_S) FROM TB_DEPO_ELEM WHERE COD_DEPO_E='" & cod & "'")
             Assert.Equal("-800", b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & salida & "'"))
             Assert.NotEqual("", b.Valor("SELECT FECHA_FIN FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
+            ' Depósito › Lista de documentos: the entry and the exit (a code the program made), with their lines.
+            Dim codigos As New List(Of String)
+            b.Dialogos.Acciones("FDepoDoc") = Sub(f)
+                                                  For Each g In {"GridView1", "GridView2"}
+                                                      Dim gv = DirectCast(Base027.Ctl(f, g), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                      codigos.AddRange(Enumerable.Range(0, gv.RowCount).Select(Function(i) g & ":" & gv.GetDataRow(i)("COD_DEPO").ToString))
+                                                  Next
+                                                  f.Close()
+                                              End Sub
+            Doc.Depo.PantallaLista(Nothing)
+            b.Sql("DELETE FROM CFG_Deposito")
+            Assert.True({cod, salida}.All(Function(c) codigos.Contains("GridView1:" & c) AndAlso codigos.Contains("GridView2:" & c)), salida & " / " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
@@ -168,10 +183,13 @@ Public Class DepositoTests
         Using b As New Base027
             Maestros(b)
             ' Depósito › Datos básicos › Conceptos and Tarifas: storage at 0.10 a kilo for C3.
-            b.Sql("INSERT INTO TB_DEPO_CONC_EVDEBEX (CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG) VALUES ('ALM','Almacenaje','1',0.1)")
+            b.Sql("INSERT INTO TB_DEPO_CONC_EVDEBEX (CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG,CodIva) VALUES ('ALM','Almacenaje','1',0.1,'G')")
+            If b.Valor("SELECT COUNT(*) FROM D_Tipos_Iva WHERE TipIva='G'") = "0" Then b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('G', 'General', 21, 5.2)")
             b.Sql("INSERT INTO TB_DEPO_TARIFA (CODIGO,TIPO_TERCERO,COD_TERCERO,COD_CENTRO,PRECIO_KG,DIVISA) VALUES ('ALM','CLI','C3','1',0.1,'EUR')")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Dim cod = Entrada(b, m, "C3")
+            ' Dated today, so that the invoicing of the entries between two dates takes it.
+            b.Sql("UPDATE TB_DEPO_CAB SET FECHA=" & b.ST.Core.dbE.SQL.A_Fecha(Today) & " WHERE COD_DEPO='" & cod & "'")
             ' INICIAR:DEPO:DOCS, the entry's "Conceptos a facturar": the customer's tariffs copied to it.
             b.Dialogos.Acciones("FDepoDoc") = Sub(f)
                                                   Dim gv = DirectCast(Base027.Ctl(f, "GridView1"), DevExpress.XtraGrid.Views.Grid.GridView)
@@ -184,7 +202,7 @@ Public Class DepositoTests
                                                         f.Close()
                                                     End Sub
             Doc.Depo.PantallaLista(Nothing)
-            Assert.Equal("ALM", b.Valor("SELECT CODIGO FROM TB_DEPO_CONC WHERE COD_DEPO='" & cod & "'"))
+            Assert.Equal("ALM|Almacenaje|1|G", b.Valor("SELECT CODIGO || '|' || CONCEPTO || '|' || PERIOCIDAD || '|' || CodIva FROM TB_DEPO_CONC WHERE COD_DEPO='" & cod & "'"))
             ' Depósito › Generación de facturas: customer C3, invoiced today with its balances.
             b.Dialogos.Acciones("FDepoFact") = Sub(f)
                                                    DirectCast(Base027.Ctl(f, "TCliente"), Control).Text = "C3"
@@ -196,8 +214,10 @@ Public Class DepositoTests
                                                End Sub
             Base027.Llamar(m, "GeneraciónDeFacturasToolStripMenuItem_Click", m, EventArgs.Empty)
             Assert.True(b.Valor("SELECT COUNT(*) FROM TB_CABFACT WHERE COD_TERCERO='C3'") = "1", String.Join(vbLf, b.Dialogos.Vistos))
-            ' Storage of the 830 kg gross held (520 + 310), one line an article.
-            Assert.Equal("830", b.Valor("SELECT SUM(L.KG) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='C3' AND L.CODIGO='ALM'"))
+            ' Storage of the 830 kg gross held (520 + 310), one balance line an article.
+            Assert.Equal("830", b.Valor("SELECT SUM(L.KG) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='C3' AND L.CODIGO='ALM' AND COALESCE(L.ALBARAN,'')=''"))
+            ' The entry's charge lines, one an article, named and taxed as the concept.
+            Assert.Equal("2|Almacenaje|G|21", b.Valor("SELECT COUNT(*) || '|' || MIN(L.CONCEPTO) || '|' || MIN(L.CodIva) || '|' || MIN(L.P_IVA) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='C3' AND L.CODIGO='ALM' AND L.ALBARAN='" & cod & "'"))
         End Using
     End Sub
 

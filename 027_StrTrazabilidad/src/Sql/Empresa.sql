@@ -4,6 +4,18 @@
 -- CFG_Deposito ...) are created by the program's own structure check and are not repeated here.
 -- Plain T-SQL; one statement per ';' at a line end.
 
+CREATE TABLE AL_Almacenes (
+    Almacen varchar(15) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
+);
+
 CREATE TABLE AL_Inventarios (
     Inventario int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Nombre varchar(100),
@@ -29,7 +41,7 @@ CREATE TABLE AL_InventariosLin (
 CREATE TABLE AL_Movim (
     Fecha datetime,
     Almacen varchar(50),
-    ID int,
+    ID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     CodArticulo varchar(20),
     SaldoUnidades decimal(18,4),
     SaldoKg decimal(18,4),
@@ -48,6 +60,18 @@ CREATE TABLE AL_Movim (
     FechaCrea datetime,
     FechaActualiza datetime,
     UsuarioActualiza varchar(50)
+);
+
+CREATE TABLE AL_TiposAlmacen (
+    Tipo varchar(15) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
 );
 
 CREATE TABLE ARTICULOS (
@@ -3581,7 +3605,7 @@ CREATE TABLE TB_DEPO_CAB (
 );
 
 CREATE TABLE TB_DEPO_CONC (
-    COD_DEPO varchar(20),
+    COD_DEPO varchar(22),
     CODIGO varchar(20),
     FACTURADO_HASTA datetime,
     CONCEPTO varchar(100),
@@ -3612,8 +3636,8 @@ CREATE TABLE TB_DEPO_CONC_EVDEBEX (
 
 CREATE TABLE TB_DEPO_ELEM (
     ID varchar(20) NOT NULL,
-    COD_DEPO_E varchar(20),
-    COD_DEPO_S varchar(20),
+    COD_DEPO_E varchar(22),
+    COD_DEPO_S varchar(22),
     MARCADO bit,
     FECHA_SALIDA datetime,
     LINEA_E int,
@@ -3663,7 +3687,7 @@ CREATE TABLE TB_DEPO_ELEM_PROC (
 );
 
 CREATE TABLE TB_DEPO_LIN (
-    COD_DEPO varchar(20),
+    COD_DEPO varchar(22),
     NUM_LINEA int,
     UDS decimal(18,4),
     KGS decimal(18,4),
@@ -3710,9 +3734,6 @@ CREATE TABLE TB_DEPO_TARIFA (
     TIPO_TERCERO varchar(20),
     COD_TERCERO varchar(20),
     COD_CENTRO varchar(20),
-    CONCEPTO varchar(100),
-    PERIOCIDAD varchar(50),
-    CodIva varchar(20),
     Usuario varchar(20),
     PRECIO_KG decimal(18,4),
     PRECIO_PALET decimal(18,4),
