@@ -288,4 +288,69 @@ Public Class VacunoTests
         End Using
     End Sub
 
+    ' Matanza › Vacuno › Partidas, Nueva partida: once saved, Nuevo adds an animal with Dib and
+    ' Declaración ticked, Hoja saneamiento unticked and its guide typed, and the lot's animals list shows it at once; the lot
+    ' opened again from the list shows its series, number and state, and its animal the ticks and guide.
+    <Fact>
+    Public Sub FichaPartida_NuevoAnimalSeLista_YAlReabrirSeVenSerieEstadoYDocumentos()
+        Using b As New Base027
+            b.ST.Modulos.CambiarActivacion("Matanza_Vacuno", True, "CLAVE_ACTIVACION")
+            Try
+                b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='GAN'")
+                b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('GAN', 'Ganaderos', 'P')")
+                b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE) VALUES ('G59', 'Ganadero 59')")
+                b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) SELECT 'MP', 'EMP1', '01', '" & Today.Year & "', 'MV', 0 WHERE NOT EXISTS (SELECT 1 FROM TB_CONTADORES WHERE TIPO='MP' AND SERIE='MV')")
+                Dim listados = -1, ficha = "", animal = ""
+                b.Dialogos.Acciones("FMatVPartida") =
+                    Sub(p)
+                        DirectCast(Base027.Ctl(p, "TTercero"), TextBox).Text = "G59"
+                        DirectCast(Base027.Ctl(p, "LTipoTercero"), Label).Text = "GAN"
+                        Base027.Clic(Base027.Ctl(p, "TSB_Grabar"))
+                        b.Dialogos.Acciones("FMatVPartidaLinea") =
+                            Sub(l)
+                                DirectCast(Base027.Ctl(l, "TCrotal"), TextBox).Text = "ES590000001"
+                                DirectCast(Base027.Ctl(l, "ChDib"), CheckBox).Checked = True
+                                DirectCast(Base027.Ctl(l, "ChHojaSaneamiento"), CheckBox).Checked = False
+                                DirectCast(Base027.Ctl(l, "ChDeclaracion"), CheckBox).Checked = True
+                                DirectCast(Base027.Ctl(l, "TGuia"), TextBox).Text = "GUIA-59"
+                                Base027.Clic(Base027.Ctl(l, "TSB_Grabar"))
+                            End Sub
+                        Base027.Clic(Base027.Ctl(p, "TSB_Nuevo"))
+                        listados = DirectCast(Base027.Ctl(p, "LV"), ListView).Items.Count
+                        Base027.Clic(Base027.Ctl(p, "TSB_Cancelar"))
+                    End Sub
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                Base027.Clic(Base027.Ctl(m, "MatVPartidasMenuItem"))
+                Dim lista = Base027.Abierto("FMatVPartidas")
+                Base027.Clic(Base027.Ctl(lista, "TSB_Nuevo"))
+                b.Dialogos.Acciones("FMatVPartida") =
+                    Sub(p)
+                        ficha = DirectCast(Base027.Ctl(p, "TSerie"), TextBox).Text & "|" & DirectCast(Base027.Ctl(p, "TNumero"), TextBox).Text & "|" & DirectCast(Base027.Ctl(p, "CoEstado"), ComboBox).Text
+                        DirectCast(Base027.Ctl(p, "TabC"), TabControl).SelectedTab = DirectCast(Base027.Ctl(p, "TabDetalle"), TabPage)
+                        Base027.Clic(Base027.Ctl(p, "TSB_Lista"))
+                        DirectCast(Base027.Ctl(p, "LV"), ListView).Items(0).Selected = True
+                        b.Dialogos.Acciones("FMatVPartidaLinea") =
+                            Sub(l)
+                                animal = String.Join("|", {"ChDib", "ChHojaSaneamiento", "ChDeclaracion"}.Select(Function(c) DirectCast(Base027.Ctl(l, c), CheckBox).Checked)) & "|" & DirectCast(Base027.Ctl(l, "TGuia"), TextBox).Text
+                                l.Close()
+                            End Sub
+                        Base027.Clic(Base027.Ctl(p, "TSB_Editar"))
+                        Base027.Clic(Base027.Ctl(p, "TSB_Cancelar"))
+                    End Sub
+                DirectCast(Base027.Ctl(lista, "TTercero"), TextBox).Text = "G59"
+                Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
+                Base027.Clic(Base027.Ctl(lista, "TSB_Editar"))
+                lista.Close()
+                Dim id = b.Valor("SELECT MAX(Id) FROM MV_Partidas WHERE CodTercero='G59'")
+                Assert.True(listados = 1, String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal(b.Valor("SELECT Serie || '|' || Numero FROM MV_Partidas WHERE Serie='MV' AND Estado='P' AND Id=" & id) & "|Provisional", ficha)
+                Assert.Equal("True|False|True|GUIA-59", animal)
+                Assert.Equal("1|0|1|GUIA-59", b.Valor("SELECT DocDib || '|' || DocHoja || '|' || DocDeclaracion || '|' || Guia FROM MV_PartidasLin WHERE Linea=1 AND Id=" & id))
+            Finally
+                b.Sql("UPDATE MV_Partidas SET Estado='C' WHERE CodTercero='G59'")
+                b.ST.Modulos.CambiarActivacion("Matanza_Vacuno", False, "CLAVE_ACTIVACION")
+            End Try
+        End Using
+    End Sub
+
 End Class

@@ -10,12 +10,12 @@ Namespace StrTrazabilidad
                 If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return False
                 Dim r As DataRow = dt.Rows(0)
                 Dim v = Function(c As String) If(dt.Columns.Contains(c), r(c).ToString, "")
-                TId.Text = z_Id.ToString
+                TId.Text = z_Id.ToString : TSerie.Text = v("Serie") : TNumero.Text = v("Numero")
                 TTercero.Text = v("CodTercero") : TCentro.Text = v("CodCentro") : LTipoTercero.Text = v("TipoTercero")
                 LTercero.Text = _ST.Core.Empresa.Terceros.DimeNombre(TTercero.Text)
                 If IsDate(v("Fecha")) Then TFecha.Text = Format(CDate(v("Fecha")), "d")
                 TGuia.Text = v("Guia") : TExplotacion.Text = v("Explotacion") : TObservacion.Text = v("Observacion")
-                SW.Form.Control.Combo.Situar(CoEstado, v("Estado"))
+                CoEstado.SelectedIndex = Array.IndexOf({"P", "E", "D"}, v("Estado"))
                 ChGenerarCompraAnimales.Checked = SL.__DB.__A_Boolean(v("RealizarCompra")) : ChMaquila.Checked = SL.__DB.__A_Boolean(v("EsMaquila"))
                 Return True
             Catch ex As Exception

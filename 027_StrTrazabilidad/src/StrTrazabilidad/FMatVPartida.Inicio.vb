@@ -16,6 +16,8 @@ Namespace StrTrazabilidad
             _ClEvEntrador.AsignarEventos(True, "P", BEntradorTipo, LEntradorTipo, BEntradorTercero, TEntradorTercero, BEntradorCentro, TEntradorCentro, Nothing, LEntradorTipoNombre, LEntradorTerceroNombre, LEntradorCentroNombre)
             _ClEvTTte = New CalriRia.__Core.__Empresa.__Terceros.__EventosTercero(_ST.Core)
             _ClEvTTte.AsignarEventos(True, "P", BTteTipo, LTteTipo, BTteCodigo, TTteCodigo, BTteCentro, TTteCentro, Nothing, LTteTipoNombre, LTteCodigoNombre, LTteCentroNombre)
+            ' The lot's states P, E and D (Doc.Partidas.CambiarEstado), in that order.
+            CoEstado.Items.AddRange({"Provisional", "En matanza", "Definitiva"})
             If z_Id <> 0 Then
                 RellenaPartida()
             ElseIf Not IsDate(TFecha.Text) Then
@@ -45,6 +47,7 @@ Namespace StrTrazabilidad
         Private Sub TSB_Nuevo_Click(sender As Object, e As EventArgs) Handles TSB_Nuevo.Click
             If z_Id = 0 Then MsgBox("Grabe antes la partida") : Return
             StrT.Doc.MatV.Partidas.PantallaNuevaLinea(z_Id)
+            StrT.Doc.MatV.Partidas.ListaElementos(z_Id, LV)
         End Sub
 
         Private Sub BFecha_Click(sender As Object, e As EventArgs) Handles BFecha.Click, BFechaCierre.Click
