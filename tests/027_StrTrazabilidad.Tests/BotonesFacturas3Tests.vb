@@ -184,6 +184,7 @@ Public Class BotonesFacturas3Tests
     ' Exportar facturas with FraVCodExport "-1" (A3's company 1): the invoice, its text line and 10 kg
     ' at 6 priced by weight, reaches A3 as an invoice of the customer of 60 + 10 % (the article's VAT
     ' in A3) with the text line as its concept alone, and its effect of 66 to collect; it is marked exported.
+    ' Exported again, it is told and A3 gets nothing; once its mark is taken off it goes again.
     <Fact>
     Public Sub Lista_ExportarFacturasAA3ERP()
         Using b As New Base027
@@ -210,8 +211,19 @@ Public Class BotonesFacturas3Tests
             Dim lineas = a3.DataTable("SELECT CODART, DESCLIN, UNIDADES, PRECIO FROM LINEFACT ORDER BY NUMLINFAC").Rows.Cast(Of DataRow)
             Assert.Equal({"|" & texto, "AFAC|Lomo|10|6"}, lineas.Select(Function(r) r(0).ToString & "|" & r(1).ToString & If(r(0).ToString = "", "", "|" & Val(r(2)) & "|" & Val(r(3)))))
             Assert.Equal("C|W49|66", v("SELECT COBPAG+'|'+CODTERCERO+'|'+CAST(CAST(IMPORTE AS INT) AS VARCHAR) FROM CARTERA"))
-            a3.Conexion.Close()
             Assert.NotEqual("", b.Valor("SELECT FECHA_EXP FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            ' Exported, it is told and not sent again; with its mark taken off it is sent again.
+            Dim enA3 = Function() v("SELECT CAST(COUNT(*) AS VARCHAR)+'|'+CAST((SELECT COUNT(*) FROM CARTERA) AS VARCHAR) FROM CABEFACV")
+            Parametros(b, {"FraVCodExport", "-1"})
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "ExportarFacturasMenuItem"))
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("La factura fue exportada por"))
+            Assert.Equal("1|1", enA3())
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "QuitarMarcasDeExportadasToolStripMenuItem"))
+            Todas(l) : Base027.Clic(Base027.Ctl(l, "ExportarFacturasMenuItem"))
+            Parametros(b, {"FraVCodExport", Nothing})
+            Assert.Equal("2|2", enA3())
+            a3.Conexion.Close()
         End Using
     End Sub
 

@@ -44,9 +44,21 @@ Public Class FacturasMenusTests
             Assert.Equal(2, Vista(l).RowCount)
             b.Dialogos.Respuesta = DialogResult.Yes
             Todas(l)
-            Base027.Clic(Base027.Ctl(l, "AgruparFrasMenuItem"))
+            ' At 140 a line, grouped on a Spanish workstation (thousands point): its pesetas are its euros
+            ' at 166.386 (280 make 46588), the total the sum of its rounded parts.
+            b.Sql("UPDATE TB_LINFACT SET PRECIO_DIVISA=140 WHERE CODIGO='AFAC' AND COD_FACTURA IN (SELECT COD_FACTURA FROM TB_CABFACT WHERE COD_TERCERO='CDUP')")
+            Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+            Try
+                Base027.Clic(Base027.Ctl(l, "AgruparFrasMenuItem"))
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = cultura
+            End Try
             Assert.Equal(1, Vista(l).RowCount)
             Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM TB_LINFACT L JOIN TB_CABFACT C ON C.COD_FACTURA=L.COD_FACTURA WHERE C.COD_TERCERO='CDUP' AND L.CODIGO='AFAC'"))
+            For Each t In {"TB_CABFACT", "TB_RESFACT"}
+                Assert.Equal("280|46588|56372", b.Valor("SELECT CAST(SUM(BASE_EUR) AS VARCHAR)+'|'+CAST(SUM(BASE_PTS) AS VARCHAR)+'|'+CAST(SUM(TOTAL_PTS) AS VARCHAR) FROM " & t & " WHERE COD_FACTURA IN (SELECT COD_FACTURA FROM TB_CABFACT WHERE COD_TERCERO='CDUP')"))
+            Next
         End Using
     End Sub
 

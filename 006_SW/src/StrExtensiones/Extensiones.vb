@@ -20,7 +20,8 @@ Public Module Extensiones
     ''' <summary>
     ''' Reads a number written with either separator: "12,5" and "12.5" both give 12.5. When
     ''' both appear, the last one is the decimal separator and the other groups thousands
-    ''' ("1.234,5" and "1,234.5" give 1234.5).
+    ''' ("1.234,5" and "1,234.5" give 1234.5). Where the comma is the decimal separator, points
+    ''' alone in groups of three group thousands, as Format(x, "#,##0") writes them ("46.588" gives 46588).
     ''' </summary>
     Private Function LeerNumero(texto As String, ByRef resultado As Decimal) As Boolean
         resultado = 0
@@ -37,6 +38,8 @@ Public Module Extensiones
         ElseIf pc >= 0 Then
             If t.IndexOf(","c) <> pc Then Return False
             t = t.Replace(",", ".")
+        ElseIf SYS_SeparadorDecimal() = "," AndAlso Regex.IsMatch(t, "^[-+]?\d{1,3}(\.\d{3})+$") Then
+            t = t.Replace(".", "")
         End If
         Return Decimal.TryParse(t, NumberStyles.Float, CultureInfo.InvariantCulture, resultado)
     End Function
@@ -45,7 +48,7 @@ Public Module Extensiones
         If valor Is Nothing OrElse valor Is DBNull.Value Then Return Nothing
         If TypeOf valor Is Boolean Then Return If(CBool(valor), "1", "0")
         If TypeOf valor Is IConvertible AndAlso Not TypeOf valor Is String AndAlso Not TypeOf valor Is Date Then
-            Return Convert.ToString(valor, CultureInfo.InvariantCulture)
+            Return Convert.ToString(valor, CultureInfo.CurrentCulture)
         End If
         Return valor.ToString
     End Function

@@ -68,8 +68,10 @@ Namespace StrTrazabilidad
             Next
         End Sub
 
+        ' An invoice already exported (FECHA_EXP) is told and not sent again until its mark is taken off.
         Private Sub ExportarFacturasMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarFacturasMenuItem.Click
             For Each Cod In Seleccion()
+                If Doc.Fra.EstaExportada(EsCompra, Cod, True, "No se exporta de nuevo: quite antes su marca de exportada.") Then Continue For
                 If Not Doc.Fra.Exportar(EsCompra, Cod) Then Exit For
             Next
             RehacerLista()
