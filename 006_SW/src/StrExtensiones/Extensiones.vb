@@ -21,7 +21,7 @@ Public Module Extensiones
     ''' Reads a number written with either separator: "12,5" and "12.5" both give 12.5. When
     ''' both appear, the last one is the decimal separator and the other groups thousands
     ''' ("1.234,5" and "1,234.5" give 1234.5). Where the comma is the decimal separator, points
-    ''' alone in groups of three group thousands, as Format(x, "#,##0") writes them ("46.588" gives 46588).
+    ''' alone in groups of three group thousands, as Format(x, "#,##0") writes them ("46.588" gives 46588; "0.125" stays 0.125).
     ''' </summary>
     Private Function LeerNumero(texto As String, ByRef resultado As Decimal) As Boolean
         resultado = 0
@@ -38,7 +38,7 @@ Public Module Extensiones
         ElseIf pc >= 0 Then
             If t.IndexOf(","c) <> pc Then Return False
             t = t.Replace(",", ".")
-        ElseIf SYS_SeparadorDecimal() = "," AndAlso Regex.IsMatch(t, "^[-+]?\d{1,3}(\.\d{3})+$") Then
+        ElseIf SYS_SeparadorDecimal() = "," AndAlso Regex.IsMatch(t, "^[-+]?[1-9]\d{0,2}(\.\d{3})+$") Then
             t = t.Replace(".", "")
         End If
         Return Decimal.TryParse(t, NumberStyles.Float, CultureInfo.InvariantCulture, resultado)
