@@ -123,7 +123,7 @@ Partial Public Class __Maestro
         Return True
     End Function
 
-    ''' <summary>The same for a DevExpress combo, whose items are the texts; the value chosen is its text.</summary>
+    ''' <summary>The same for a DevExpress combo, whose items are the codes: its text is the code chosen.</summary>
     Public Overridable Function WinRellenaCombo(Combo As DevExpress.XtraEditors.ComboBoxEdit, LineaEnBlanco As Boolean, Optional Condicion As String = "{OmitirAnulados}",
                                               Optional CampoMostrar As String = "{CampoNombre}", Optional MostrarCodigo As Boolean = False, Optional Editable As Boolean = False,
                                               Optional ValorDefecto As String = "", Optional Orden As String = "", Optional SoloSiVacio As Boolean = False) As Boolean
@@ -132,13 +132,10 @@ Partial Public Class __Maestro
         If dt Is Nothing Then Return False
         Combo.Properties.Items.Clear()
         For Each r As DataRow In dt.Rows
-            Combo.Properties.Items.Add(r("Texto").ToString)
+            Combo.Properties.Items.Add(r("Codigo").ToString)
         Next
         Combo.Properties.TextEditStyle = If(Editable, DevExpress.XtraEditors.Controls.TextEditStyles.Standard, DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor)
-        If ValorDefecto <> "" Then
-            Dim r As DataRow = dt.Rows.Cast(Of DataRow).FirstOrDefault(Function(x) x("Codigo").ToString = ValorDefecto)
-            Combo.EditValue = If(r Is Nothing, ValorDefecto, r("Texto").ToString)
-        End If
+        If ValorDefecto <> "" Then Combo.EditValue = ValorDefecto
         Return True
     End Function
 

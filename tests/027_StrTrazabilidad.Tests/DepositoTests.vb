@@ -142,9 +142,9 @@ Public Class DepositoTests
             b.Sql("INSERT INTO UBICACION (Cod_Ubicacion,Nombre,CH_DEPOSITO) VALUES ('U1','Cámara depósito',1)")
             b.Sql("DELETE FROM TB_DEPO_PROCESOS WHERE Proceso='Expedición'")
             b.Sql("INSERT INTO TB_DEPO_PROCESOS (Proceso,Nombre) VALUES ('Expedición','Expedición')")
-            ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1, a deposit location it offers.
+            ' Depósito › Salida de depósito: the customer's elements, both moved to the list to ship, leave from U1, chosen in the box of deposit locations.
             b.Dialogos.Acciones("FDepoMovimiento") = Sub(f)
-                                                         Assert.Contains(DirectCast(Base027.Ctl(f, "CoUbicacion"), DevExpress.XtraEditors.ComboBoxEdit).Properties.Items.Cast(Of Object).Select(Function(i) i.ToString), Function(i) i.EndsWith("Cámara depósito"))
+                                                         Dim ub = DirectCast(Base027.Ctl(f, "CoUbicacion"), DevExpress.XtraEditors.ComboBoxEdit)
                                                          DirectCast(Base027.Ctl(f, "LCodTipoTercero"), Control).Text = "CLI"
                                                          DirectCast(Base027.Ctl(f, "LCodTercero"), Control).Text = "C2"
                                                          Base027.Clic(Base027.Ctl(f, "BAceptar"))
@@ -152,13 +152,14 @@ Public Class DepositoTests
                                                          Assert.Equal(2, gv.RowCount)
                                                          gv.SelectRow(0) : gv.SelectRow(1)
                                                          Base027.Clic(Base027.Ctl(f, "BBajar"))
-                                                         DirectCast(Base027.Ctl(f, "CoUbicacion"), Control).Text = "U1"
+                                                         ub.SelectedItem = ub.Properties.Items.Cast(Of Object).First(Function(i) i.ToString.StartsWith("U1"))
                                                          Base027.Clic(Base027.Ctl(f, "BFinalizar"))
                                                      End Sub
             Base027.Llamar(m, "SalidaDeDepósitoToolStripMenuItem_Click", m, EventArgs.Empty)
             Assert.True("0" = b.Valor("SELECT COUNT(*) FROM TB_DEPO_ELEM WHERE COD_DEPO_E='" & cod & "' AND COD_DEPO_S IS NULL"), String.Join(vbLf, b.Dialogos.Vistos))
             Dim salida = b.Valor("SELECT MAX(COD_DEPO_S) FROM TB_DEPO_ELEM WHERE COD_DEPO_E='" & cod & "'")
             Assert.Equal("-800", b.Valor("SELECT SUM(KGS) FROM TB_DEPO_LIN WHERE COD_DEPO='" & salida & "'"))
+            Assert.Equal("U1|U1", b.Valor("SELECT MAX(L.UBICACION) || '|' || MAX(E.UBICACION) FROM TB_DEPO_LIN L, TB_DEPO_ELEM E WHERE L.COD_DEPO='" & salida & "' AND E.COD_DEPO_S='" & salida & "'"))
             Assert.NotEqual("", b.Valor("SELECT FECHA_FIN FROM TB_DEPO_CAB WHERE COD_DEPO='" & cod & "'"))
         End Using
     End Sub

@@ -24,8 +24,9 @@ Public Class ContratoTests
         End Using
     End Sub
 
-    ' The sales contracts' list (Ventas › Contratos): Nuevo, code, name and type, saved; a line of
-    ' 1000 kg at 7 saved; the contract reopened shows its line in the line's boxes.
+    ' The sales contracts' list (Ventas › Contratos): Nuevo, code, name and type, saved in EUR
+    ' chosen in its box; a line of 1000 boxes (unit chosen in its box) at 7 saved, in euros
+    ' as well; the contract reopened shows its line in the line's boxes.
     <Fact>
     Public Sub NuevoDeLaListaConUnaLineaSeReabreConSusValores()
         Using b As New Base
@@ -35,23 +36,32 @@ Public Class ContratoTests
             b.Sql("INSERT INTO ContratosTipos (Tipo, Nombre, Ventas) VALUES ('ANUAL', 'Anual', 1)")
             b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='LOMO1'")
             b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_VENTAS) VALUES ('LOMO1', 'Lomo fresco', 1)")
+            b.Sql("DELETE FROM TB_Unidades WHERE Ud='caja'")
+            b.Sql("INSERT INTO TB_Unidades (Ud, Descripcion) VALUES ('caja', 'Caja')")
             Dim lista = b.Core.Empresa.Contratos.WinPantallaMaestro(Nothing, "EsCompra=0")
             b.Dialogos.Acciones("frmContrato") = Sub(f)
                                                      CType(Base.Ctl(f, "TCodigo"), Control).Text = "CV"
                                                      CType(Base.Ctl(f, "TNombre"), Control).Text = "Suministro lomo"
                                                      Base.Ctl(f, "SL_TipoContrato").ValorCodigo = "ANUAL"
+                                                     Dim mon = CType(Base.Ctl(f, "CoMoneda"), DevExpress.XtraEditors.ComboBoxEdit)
+                                                     mon.EditValue = ""
+                                                     mon.SelectedItem = mon.Properties.Items.Cast(Of Object).First(Function(i) i.ToString.StartsWith("EUR"))
                                                      Base.Llamar(f, "BBI_Grabar_ItemClick", Nothing, Nothing)
                                                      Base.Llamar(f, "BNuevaLinea_Click", Nothing, EventArgs.Empty)
                                                      Base.Ctl(f, "SL_Articulo").ValorCodigo = "LOMO1"
                                                      CType(Base.Ctl(f, "TCantidadEstimada"), Control).Text = "1000"
                                                      CType(Base.Ctl(f, "TPrecio"), Control).Text = "7"
+                                                     Base.Ctl(f, "CoTipoPrecio").EditValue = "ud"
+                                                     Dim ud = CType(Base.Ctl(f, "CoUdPrecio"), DevExpress.XtraEditors.ComboBoxEdit)
+                                                     ud.SelectedItem = ud.Properties.Items.Cast(Of Object).First(Function(i) i.ToString.StartsWith("caja"))
                                                      Base.Llamar(f, "BGrabarLinea_Click", Nothing, EventArgs.Empty)
                                                      Base.Llamar(f, "BBI_GrabarCerrar_ItemClick", Nothing, Nothing)
                                                  End Sub
             Base.Llamar(lista, "TSB_Nuevo_ItemClick", Nothing, Nothing)
             Dim id = CInt(b.Valor("SELECT IdContrato FROM ContratosCab WHERE Contrato='CV'"))
             Assert.Equal("0|ANUAL", b.Valor("SELECT CAST(C.EsCompra AS INT) || '|' || T.Tipo FROM ContratosCab C JOIN ContratosTipos T ON T.IdTipo=C.IdTipo WHERE C.IdContrato=" & id))
-            Assert.Equal("LOMO1|Lomo fresco|1000|7|7000|kg", b.Valor("SELECT CodArticulo || '|' || Concepto || '|' || CAST(CantidadEstimada AS INT) || '|' || CAST(PrecioMon AS INT) || '|' || CAST(ImporteMon AS INT) || '|' || UdPrecio FROM ContratosLin WHERE IdContrato=" & id))
+            Assert.Equal("EUR|7000", b.Valor("SELECT Moneda || '|' || CAST(ImporteEur AS INT) FROM ContratosCab WHERE IdContrato=" & id))
+            Assert.Equal("LOMO1|Lomo fresco|1000|7|7000|7|7000|caja", b.Valor("SELECT CodArticulo || '|' || Concepto || '|' || CAST(CantidadEstimada AS INT) || '|' || CAST(PrecioMon AS INT) || '|' || CAST(ImporteMon AS INT) || '|' || CAST(PrecioEur AS INT) || '|' || CAST(ImporteEur AS INT) || '|' || UdPrecio FROM ContratosLin WHERE IdContrato=" & id))
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("frmContrato") = Sub(f)
                                                      CType(Base.Ctl(f, "XtraTabC"), DevExpress.XtraTab.XtraTabControl).SelectedTabPage = CType(Base.Ctl(f, "XtraTabPageLineas"), DevExpress.XtraTab.XtraTabPage)
