@@ -21,6 +21,9 @@ Public Class TrabajosTests
                 Base.Controles(f).OfType(Of ListView).Single.Items(0).Selected = True
                 Base.Controles(f).OfType(Of Button).Single(Function(c) c.Name = "BEditar").PerformClick()
                 Assert.Equal("Edición de registro:Tablas", abierta)
+                ' Refreshed after the edit: the one table once, under the list's own headers.
+                Dim lv = Base.Controles(f).OfType(Of ListView).Single
+                Assert.Equal("CLIENTES|Tabla,Alias,Relación", String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text)) & "|" & String.Join(",", lv.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text)))
             End Using
         End Using
     End Sub

@@ -22,9 +22,10 @@ Namespace SW.Form
 
             ''' <summary>
             ''' Fills the list with the rows of the table (one column per table column, the first
-            ''' holding the id). Columns described in columnas take their format and width; when any
-            ''' of them sums or averages, a last row "TOTAL" holds those results. Returns the number
-            ''' of data rows.
+            ''' holding the id), emptied first unless agregar; with limpiar its columns are laid out
+            ''' anew from the table, else the list's own columns stay. Columns described in columnas
+            ''' take their format and width; when any of them sums or averages, a last row "TOTAL"
+            ''' holds those results. Returns the number of data rows.
             ''' </summary>
             Public Shared Function RellenaLV(lv As WF.ListView, datos As DataTable, Optional columnas As PropiedadesColumnas() = Nothing,
                                              Optional limpiar As Boolean = True, Optional anchoMinimo As Integer = 0,
@@ -32,10 +33,8 @@ Namespace SW.Form
                 If lv Is Nothing Then Return 0
                 lv.BeginUpdate()
                 Try
-                    If limpiar AndAlso Not agregar Then
-                        lv.Items.Clear()
-                        lv.Columns.Clear()
-                    End If
+                    If Not agregar Then lv.Items.Clear()
+                    If limpiar AndAlso Not agregar Then lv.Columns.Clear()
                     If datos Is Nothing Then Return 0
                     lv.View = WF.View.Details
                     lv.FullRowSelect = True

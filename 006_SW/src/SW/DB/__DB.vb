@@ -36,7 +36,7 @@ Namespace SW
                                     Optional limpiar As Boolean = True, Optional anchoMinimo As Integer = 0, Optional ajustarAnchos As Boolean = True, Optional agregar As Boolean = False) As Integer
             datos = DataTable(sql)
             If datos Is Nothing Then
-                If limpiar Then lv.Items.Clear()
+                If Not agregar Then lv.Items.Clear()
                 Return 0
             End If
             Return SW.Form.Control.LV.RellenaLV(lv, datos, columnas, limpiar, anchoMinimo, ajustarAnchos, agregar)
