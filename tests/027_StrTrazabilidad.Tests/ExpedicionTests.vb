@@ -52,6 +52,25 @@ Public Class ExpedicionTests
         End Using
     End Sub
 
+    ' Ventas › Pedidos › Lista de pedidos for CX1, Líneas tab: the saved order's lines, and the
+    ' order of the line in focus.
+    <Fact>
+    Public Sub ListaDePedidos_PestanaLineas_ListaLasLineasDelPedido()
+        Using b As New Base027
+            Dim f = Pedido(b, {"AX1", "2", "10"}, {"AX2", "1", "4"})
+            Dim cod = f._CodigoPedido
+            Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
+            Base027.Clic(Base027.Ctl(Base027.Abierto("FMain"), "VentasListaDePedidosMenuItem"))
+            Dim l = Base027.Abierto("FAlbVLista")
+            DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "CX1"
+            DirectCast(Base027.Ctl(l, "XtraTabControl1"), DevExpress.XtraTab.XtraTabControl).SelectedTabPageIndex = 1
+            Dim v = DirectCast(Base027.Ctl(l, "GridView2"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim lin = String.Join(" ", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)("COD_ARTICULO").ToString & ":" & v.GetDataRow(i)("CONCEPTO").ToString))
+            Assert.True("AX1:Lomo AX2:Panceta" = lin, lin & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(cod, Base027.Llamar(l, "DimeCodPedidoActual", False))
+        End Using
+    End Sub
+
     ' Detalle › Rehacer lista of the saved order: the element shipped on its line.
     <Fact>
     Public Sub Detalle_DelPedido_ListaSusElementosExpedidos()

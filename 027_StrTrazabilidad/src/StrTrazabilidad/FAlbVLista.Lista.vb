@@ -60,17 +60,22 @@ Namespace StrTrazabilidad
             Return i
         End Function
 
-        ''' <summary>Fills the headers' grid with the documents the filter selects.</summary>
+        ''' <summary>
+        ''' Fills the grid of the tab shown with the documents the filter selects: their headers, or
+        ''' on the lines tab their lines.
+        ''' </summary>
         Private Function RellenaLV() As Boolean
             Try
                 If _StrGrid Is Nothing Then _StrGrid = New DorraLor.XtraGridManager(GridControl1, _Sesion.Db, "StrT_AlbVLista")
-                Dim Sql As String = "SELECT C.* FROM " & Empresa.Docs.TablaAlbVCab & " C"
+                If _StrGridLin Is Nothing Then _StrGridLin = New DorraLor.XtraGridManager(GridControl2, _Sesion.Db, "StrT_AlbVLista_Lin")
+                Dim Lineas As Boolean = XtraTabControl1.SelectedTabPageIndex = 1
+                Dim Sql As String = If(Lineas, "SELECT L.* FROM " & Empresa.Docs.TablaAlbVLin & " L JOIN ", "SELECT C.* FROM ") & Empresa.Docs.TablaAlbVCab & " C" & If(Lineas, " ON C.COD_PEDIDO=L.COD_PEDIDO", "")
                 If CoFiltroTerceros.Text <> "" Then Sql &= " JOIN " & Empresa.TablaTerceros & " T ON T.COD_TERCERO=C.COD_TERCERO"
                 Dim w As String = DimeFiltro("C", "L")
                 If w <> "" Then Sql &= " WHERE " & w
-                Sql &= " ORDER BY C.COD_PEDIDO"
+                Sql &= " ORDER BY C.COD_PEDIDO" & If(Lineas, ",L.SIGES_NMLINEA", "")
                 _UltimaSql = Sql
-                Return _StrGrid.RellenaLista(Sql)
+                Return If(Lineas, _StrGridLin, _StrGrid).RellenaLista(Sql)
             Catch ex As Exception
                 MostrarError(ex)
                 Return False

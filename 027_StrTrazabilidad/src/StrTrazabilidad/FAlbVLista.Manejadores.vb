@@ -32,9 +32,10 @@ Partial Public Class FAlbVLista
         RellenaLV()
     End Sub
 
-    ' The list the form fills is the headers' one.
+    ' The list of the tab shown: headers or lines.
     Private Sub TS_CopiarLista_Click(sender As Object, e As EventArgs) Handles TS_CopiarLista.Click, CopiarListaMenuItem.Click
-        If _StrGrid IsNot Nothing Then _StrGrid.Copiar(False, False)
+        Dim g = If(XtraTabControl1.SelectedTabPageIndex = 1, _StrGridLin, _StrGrid)
+        If g IsNot Nothing Then g.Copiar(False, False)
     End Sub
 
     ' The print button prints the current document as the note's own screen does: a closed one as
