@@ -112,6 +112,8 @@ Public Class ExpedicionTests
                     Teclear(g, fila, 8, l(1))
                     Teclear(g, fila, 10, l(2))
                 Next
+                ' A click into the new row, left untouched, adds no line.
+                g.CurrentCell = g(4, g.NewRowIndex)
                 Dim cod = f._CodigoPedido
                 Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
                 Dim docs = b.ST.Core.Empresa.Docs

@@ -148,9 +148,10 @@ Public Class StrDataGr
     Protected Overrides Sub OnKeyDown(e As WF.KeyEventArgs)
         RaiseEvent KeyDownGrid(Me, e)
         ' Delete asks UserDeletingRow for each chosen row, as the grid does on Windows (Mono's
-        ' takes them out without asking); the rows refused stay.
+        ' takes them out without asking); the rows refused stay. The untouched row added on
+        ' entering the new row is no line: it goes without asking.
         If Not e.Handled AndAlso e.KeyCode = WF.Keys.Delete AndAlso AllowUserToDeleteRows AndAlso Not IsCurrentCellInEditMode Then
-            For Each r In SelectedRows.Cast(Of WF.DataGridViewRow).Where(Function(f) Not f.IsNewRow).ToList
+            For Each r In SelectedRows.Cast(Of WF.DataGridViewRow).Where(Function(f) Not f.IsNewRow AndAlso (FilaIntacta() Is Nothing OrElse TryCast(f.DataBoundItem, DataRowView)?.Row IsNot FilaIntacta())).ToList
                 Dim a As New WF.DataGridViewRowCancelEventArgs(r)
                 OnUserDeletingRow(a)
                 If a.Cancel AndAlso r.Index >= 0 Then r.Selected = False
@@ -175,7 +176,8 @@ Public Class StrDataGr
     ''' <summary>
     ''' On a grid bound to a table, entering its new row (click, Tab, arrow) adds an empty row of
     ''' the table there, as the grid does on Windows, and the line is typed into it; leaving it
-    ''' upwards with every cell still empty takes it out again. Mono's own new row (the binding's
+    ''' upwards with every cell still empty takes it out again (as do EndEdit and Delete, so a new
+    ''' row left untouched adds no line however it is left). Mono's own new row (the binding's
     ''' AddNew) moves the current cell while it adds, so typing went into another row and blank
     ''' rows were left behind.
     ''' </summary>
@@ -183,7 +185,7 @@ Public Class StrDataGr
         If _anadiendo Then Return False
         Dim vista = If(DataSource Is Nothing OrElse rowIndex < 0 OrElse Not AllowUserToAddRows, Nothing, TryCast(TryCast(BindingContext(DataSource, DataMember), WF.CurrencyManager)?.List, DataView))
         If vista Is Nothing Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
-        Dim vacia = If(_nueva IsNot Nothing AndAlso _nueva.RowState = DataRowState.Added AndAlso _nueva.ItemArray.All(Function(v) v Is DBNull.Value OrElse "".Equals(v)), _nueva, Nothing)
+        Dim vacia = FilaIntacta()
         Dim i = If(vacia Is Nothing, -1, vista.Cast(Of DataRowView).ToList.FindIndex(Function(f) f.Row Is vacia))
         If rowIndex = NewRowIndex AndAlso vista.Count < Rows.Count - 1 Then
             ' The current row is being taken out of the table: the row above it becomes current.
@@ -207,6 +209,25 @@ Public Class StrDataGr
             Finally
                 _anadiendo = False
             End Try
+            _nueva = Nothing
+        End If
+        Return True
+    End Function
+
+    ''' <summary>The table row added on entering the new row while every cell of it is still empty.</summary>
+    Private Function FilaIntacta() As DataRow
+        Return If(_nueva IsNot Nothing AndAlso _nueva.RowState = DataRowState.Added AndAlso _nueva.ItemArray.All(Function(v) v Is DBNull.Value OrElse "".Equals(v)), _nueva, Nothing)
+    End Function
+
+    ''' <summary>
+    ''' Ending the edit (as a save does first) with that row still untouched and current takes it
+    ''' out again, as the grid on Windows adds no line for a new row left untouched.
+    ''' </summary>
+    Public Shadows Function EndEdit() As Boolean
+        If Not MyBase.EndEdit() Then Return False
+        Dim intacta = FilaIntacta()
+        If intacta IsNot Nothing AndAlso TryCast(CurrentRow?.DataBoundItem, DataRowView)?.Row Is intacta Then
+            intacta.Delete()
             _nueva = Nothing
         End If
         Return True
