@@ -151,7 +151,8 @@ Public Class StrDataGr
         ' takes them out without asking); the rows refused stay. The untouched row added on
         ' entering the new row is no line: it goes without asking.
         If Not e.Handled AndAlso e.KeyCode = WF.Keys.Delete AndAlso AllowUserToDeleteRows AndAlso Not IsCurrentCellInEditMode Then
-            For Each r In SelectedRows.Cast(Of WF.DataGridViewRow).Where(Function(f) Not f.IsNewRow AndAlso (FilaIntacta() Is Nothing OrElse TryCast(f.DataBoundItem, DataRowView)?.Row IsNot FilaIntacta())).ToList
+            Dim intacta = FilaIntacta()
+            For Each r In SelectedRows.Cast(Of WF.DataGridViewRow).Where(Function(f) Not f.IsNewRow AndAlso (intacta Is Nothing OrElse TryCast(f.DataBoundItem, DataRowView)?.Row IsNot intacta)).ToList
                 Dim a As New WF.DataGridViewRowCancelEventArgs(r)
                 OnUserDeletingRow(a)
                 If a.Cancel AndAlso r.Index >= 0 Then r.Selected = False

@@ -54,19 +54,19 @@ Namespace StrTrazabilidad
                     If(IsDate(TFechaNacimiento.Text), ",FechaNacimiento=" & q.A_Fecha(CDate(TFechaNacimiento.Text)), "") &
                     " WHERE Id=" & z_Partida & " AND Linea=" & z_Linea
                 If _Sesion.Db.EjecutarSql(Sql, False) <= 0 Then MsgBox("Error grabando la línea") : Return False
-                ' The viscera decommissioned (Decomisos e incidencias), as RellenaLinea reads them.
-                _Sesion.Db.EjecutarSqlParametros("UPDATE MV_PartidasLin SET Dec_Higado={0},Dec_Pulmon={1},Dec_Rinon={2},Dec_Corazon={3},Dec_Digestivo={4},Dec_Cabeza={5},Dec_Piel={6} WHERE Id={7} AND Linea={8}",
-                                                 {ChHigado.Checked, ChPulmon.Checked, ChRinon.Checked, ChCorazon.Checked, ChDigestivo.Checked, ChCabeza.Checked, ChPiel.Checked, z_Partida, z_Linea}, False)
-                ' The insurance, documents, states, checks, rite, seals, guide, quality programme and liver notes, as RellenaLinea reads them.
+                ' The insurance, documents, states, checks, rite, seals, guide, quality programme, liver notes and
+                ' the viscera decommissioned (Decomisos e incidencias), as RellenaLinea reads them.
                 Dim Cod = Function(c As ComboBox) SW.Form.Control.Combo.CodigoSeleccionado(c, "")
                 ' A seal left blank is kept NULL, its column being a number.
                 Dim Precinto = Function(t As TextBox) If(t.Text = "", Nothing, t.Text)
                 _Sesion.Db.EjecutarSqlParametros("UPDATE MV_PartidasLin SET Seguro={0},DocDib={1},DocHoja={2},DocDeclaracion={3},DocGuia={4},DocConduce={5},DocAutorizacion={6},Estado={7},EstadoVet={8},BajaAnteMortem={9}" &
                                                  ",Check1={10},Check2={11},Check3={12},Check4={13},Check5={14},Check6={15},Check7={16},Check8={17},Check9={18},Check10={19}" &
-                                                 ",Rito={20},Precinto1={21},Precinto2={22},Precinto3={23},Guia={24},ProgramaCalidad={25},ObsHigado={26} WHERE Id={27} AND Linea={28}",
+                                                 ",Rito={20},Precinto1={21},Precinto2={22},Precinto3={23},Guia={24},ProgramaCalidad={25},ObsHigado={26}" &
+                                                 ",Dec_Higado={27},Dec_Pulmon={28},Dec_Rinon={29},Dec_Corazon={30},Dec_Digestivo={31},Dec_Cabeza={32},Dec_Piel={33} WHERE Id={34} AND Linea={35}",
                                                  {CoSeguro.Text, ChDib.Checked, ChHojaSaneamiento.Checked, ChDeclaracion.Checked, ChGuia.Checked, ChConduce.Checked, ChAutorizacion.Checked, Cod(CoEstado), Cod(CoEstadoVet), ChBajaAnteMortem.Checked,
                                                   Check(1).Checked, Check(2).Checked, Check(3).Checked, Check(4).Checked, Check(5).Checked, Check(6).Checked, Check(7).Checked, Check(8).Checked, Check(9).Checked, Check(10).Checked,
-                                                  Cod(CoRito), Precinto(TPrecinto1), Precinto(TPrecinto2), Precinto(TPrecinto3), TGuia.Text, ChProgramaCalidad.Checked, TObsHigados.Text, z_Partida, z_Linea}, False)
+                                                  Cod(CoRito), Precinto(TPrecinto1), Precinto(TPrecinto2), Precinto(TPrecinto3), TGuia.Text, ChProgramaCalidad.Checked, TObsHigados.Text,
+                                                  ChHigado.Checked, ChPulmon.Checked, ChRinon.Checked, ChCorazon.Checked, ChDigestivo.Checked, ChCabeza.Checked, ChPiel.Checked, z_Partida, z_Linea}, False)
                 DialogResult = DialogResult.OK
                 Return True
             Catch ex As Exception
