@@ -73,6 +73,28 @@ Public Class TrabajosTests
         End Using
     End Sub
 
+    ' A section over two tables with aliases: the Campo tool lists the fields of both under their
+    ' aliases, and the chosen one is placed as the section's query names it.
+    <Fact>
+    Public Sub Diseno_CampoDeUnaSeccionConAliasSeEligeDeSusTablas()
+        Using b As New Base
+            b.Db.EjecutarSql("UPDATE ZI_SECCIONES SET TABLAS='CLIENTES C,ZI_INFORMES I' WHERE INFORME='CLI' AND SECCION=2")
+            Dim f As New FMain(b.Db, "CLI")
+            f.Show()
+            f.TSeccion.Text = "2"
+            Dim filas As Integer
+            Base.Cuando("FSeleccion", Sub(s)
+                                          filas = Base.Controles(s).OfType(Of DataGridView).Single.RowCount
+                                          If filas = 0 Then Base.Cuando("XF_Inputbox", Sub(i) i.Close())
+                                          If filas = 0 Then s.CancelButton.PerformClick() Else s.AcceptButton.PerformClick()
+                                      End Sub)
+            Base.Controles(f).OfType(Of Button).Single(Function(c) c.Name = "BObjCampo").PerformClick()
+            Assert.True(filas > 3, filas.ToString)
+            Assert.Equal("1", b.Db.DimeValorCampo("SELECT COUNT(*) FROM ZI_OBJETOS WHERE INFORME='CLI' AND SECCION=2 AND VALOR='C.COD'"))
+            f.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Impresora_ImprimeCadaTextoEntero()
         Using b As New Base

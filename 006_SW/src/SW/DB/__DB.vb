@@ -174,16 +174,16 @@ Namespace SW
             End Using
         End Function
 
-        ''' <summary>Picks columns of the tables given (separated by ';' or ','): "tabla.campo" when several tables, else "campo"; several comma separated.</summary>
+        ''' <summary>Picks columns of the tables given (separated by ';' or ',', each with its alias if any): "alias.campo" ("tabla.campo" without alias) when several tables, else "campo"; several comma separated.</summary>
         Public Function WPantalla_SeleccionarCampos2(tablas As String, Optional multiSeleccion As Boolean = False) As String
             Dim dt As New DataTable
             dt.Columns.Add("Campo") : dt.Columns.Add("Tabla") : dt.Columns.Add("Tipo")
             Dim lista = If(tablas, "").Split(";"c, ","c).Select(Function(t) t.Trim).Where(Function(t) t <> "").ToList
             For Each t In lista
-                Dim c As DataTable = Info.DimeCampos(t)
+                Dim c As DataTable = Info.DimeCampos(t.Split(" "c)(0))
                 If c Is Nothing Then Continue For
                 For Each r As DataRow In c.Rows
-                    dt.Rows.Add(If(lista.Count > 1, t & "." & r(0).ToString, r(0).ToString), t, r(1))
+                    dt.Rows.Add(If(lista.Count > 1, t.Split(" "c).Last & "." & r(0).ToString, r(0).ToString), t, r(1))
                 Next
             Next
             Return __WPantalla_Seleccion(dt, "Seleccione campo", "", "", multiSeleccion, 1, "", ",")
