@@ -389,10 +389,6 @@ Partial Public Class __Core
                     [IN]
                     RE
                     TR
-                    ' Names 027 uses.
-                    Compras = AC
-                    AlbV = AV
-                    Inventario = [IN]
                 End Enum
 
                 Public Sub New(core_ As __Core)

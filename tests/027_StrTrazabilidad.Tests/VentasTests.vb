@@ -327,6 +327,43 @@ Public Class VentasTests
         End Using
     End Sub
 
+    ' A conformed purchase note and an inventory saved in its window move an article kept by
+    ' balances: Almacén por saldos shows the note's series-number beside its movement, and
+    ' Recalcular stock takes the inventory's count as the balance.
+    <Fact>
+    Public Sub AlmacenPorSaldos_CompraEInventario_DanSuDocumentoYElSaldoContado()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='S7'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE,StockPorSaldos) VALUES ('S7','Lomo',1)")
+            b.Sql("DELETE FROM AL_Movim WHERE CodArticulo='S7'")
+            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_PEDIDO='W7A'") : b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO='W7A'")
+            b.Sql("INSERT INTO TB_ALBC_CAB (COD_PEDIDO,SERIE,NUMERO,REF_TERCERO,Almacen,FECHA_ENTREGA,FECHA_CIERRE) VALUES ('W7A','AB',7,'R7','AL7','2026-12-01','2026-12-01')")
+            b.Sql("INSERT INTO TB_ALBC_LIN (COD_PEDIDO,NUM_LINEA,COD_ARTICULO,UD_REAL,KG_REAL,PRECIO_EUR,PRECIO_DIV) VALUES ('W7A',1,'S7',10,45,2,2)")
+            Assert.True(StrTrazabilidad.StrT.Doc.AlbC.Conformar("W7A"), String.Join(" / ", b.Dialogos.Vistos))
+            b.Sql("INSERT INTO AL_Inventarios (Nombre,Almacen,Fecha) VALUES ('Recuento S7','AL7','2026-12-14')")
+            Dim inv = CInt(b.Valor("SELECT MAX(Inventario) FROM AL_Inventarios"))
+            b.Sql("INSERT INTO AL_InventariosLin (Inventario,CodArticulo,Unidades,kg,Importe) VALUES (" & inv & ",'S7',5,22.5,45)")
+            Dim f = b.Mostrar(New StrTrazabilidad.XF_Inventario(inv))
+            Assert.True(CBool(Base027.Llamar(f, "Grabar")), String.Join(" / ", b.Dialogos.Vistos))
+            f.Close()
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "AlmacenPorSaldosMenuItem"))
+            Dim w = Base027.Abierto("XF_AlmacenSaldos")
+            DirectCast(Base027.Ctl(w, "XtraTabC"), DevExpress.XtraTab.XtraTabControl).SelectedTabPageIndex = 1
+            Dim mov = DirectCast(DirectCast(Base027.Ctl(w, "GridControlMov"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim filas = Enumerable.Range(0, mov.RowCount).Select(Function(i) mov.GetDataRow(i)).Where(Function(r) r("Código").ToString = "S7").ToList
+            Assert.Equal("AC AB-7|IN ", String.Join("|", filas.Select(Function(r) r("TipoMov").ToString & " " & r("Alb.Compra").ToString)))
+            DirectCast(Base027.Ctl(w, "XtraTabC"), DevExpress.XtraTab.XtraTabControl).SelectedTabPageIndex = 0
+            Dim v = DirectCast(DirectCast(Base027.Ctl(w, "GridControlStock"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            v.SelectRow(Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)(1).ToString = "S7"))
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Llamar(w, "BBI_Recalcular_ItemClick", Nothing, Nothing)
+            Dim fila = Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)).First(Function(r) r(1).ToString = "S7")
+            Assert.True(CDbl(fila("SaldoKg")) = 22.5, String.Join(" / ", b.Dialogos.Vistos))
+            w.Close()
+        End Using
+    End Sub
+
     ' Mantenimiento › Datos básicos de ALMACENES: a warehouse type and two warehouses made with their
     ' masters' Nuevo are offered by the purchase document's Almacén combo and Almacén por saldos'
     ' picker; there Recalcular stock gives the balance of what two purchase notes moved into AL1.

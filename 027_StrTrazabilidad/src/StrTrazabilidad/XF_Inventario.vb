@@ -132,13 +132,13 @@ Public Class XF_Inventario
                     Return False
                 End If
             Else
-                ' After the header update succeeds, the count's movements of type Inventario are
+                ' After the header update succeeds, the count's movements of type IN are
                 ' removed and then registered again, so saving re-posts them. If Actualizar
                 ' returns False, no movements are touched and Grabar returns False.
                 If _Sesion.Almacen.Inventarios.Actualizar(_inventario, Campos, Valores, Nothing, "", False, False, True) Then
                     ' Actualizar movimientos
-                    _ST.Core.Empresa.Almacen.PorSaldos.EliminarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.Inventario, inventario.ToString)
-                    _ST.Core.Empresa.Almacen.PorSaldos.RegistrarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.Inventario, inventario.ToString)
+                    _ST.Core.Empresa.Almacen.PorSaldos.EliminarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.IN, inventario.ToString)
+                    _ST.Core.Empresa.Almacen.PorSaldos.RegistrarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.IN, inventario.ToString)
                     Return True
                 End If
             End If

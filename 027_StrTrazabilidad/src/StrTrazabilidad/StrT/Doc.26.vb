@@ -216,7 +216,7 @@ Partial Public Class Doc
         Public Shared Function Desconformar(CodPedido As String) As Boolean
             Try
                 ' Stock movements are removed before the confirmed flag and date are cleared.
-                _ST.Core.Empresa.Almacen.PorSaldos.EliminarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.Compras, CodPedido)
+                _ST.Core.Empresa.Almacen.PorSaldos.EliminarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.AC, CodPedido)
                 Dim Sql = "UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVCab & " SET CH_CONFORMADO=0,FE_CONFORMACION=NULL WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodPedido)
                 Dim n = _Sesion.Db.EjecutarSql(Sql)
                 ' The affected row count is used as a Boolean; zero rows means no header matched
@@ -388,9 +388,9 @@ Partial Public Class Doc
                     Sql2 &= " WHERE E.COD_PEDIDO_VENTA=" & _Sesion.Db.SQL.PonComillas(CodPedido)
                     _Sesion.Db.EjecutarSql(Sql2)
                 End If
-                ' Movements use TiposMov.Compras, the same type Desconformar removes, so
+                ' Movements use TiposMov.AC, the same type Desconformar removes, so
                 ' confirming and unconfirming stay symmetric.
-                _ST.Core.Empresa.Almacen.PorSaldos.RegistrarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.Compras, CodPedido)
+                _ST.Core.Empresa.Almacen.PorSaldos.RegistrarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.AC, CodPedido)
                 Sql = "UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVCab & " SET CH_CONFORMADO=1,FE_CONFORMACION=" & _Sesion.Db.SQL.A_Fecha(_ST.Core.Fecha, True)
                 Sql &= SqlExtra
                 Sql &= ",CONFORMADO_POR=" & _Sesion.Db.SQL.PonComillas(_ST.Usuario)

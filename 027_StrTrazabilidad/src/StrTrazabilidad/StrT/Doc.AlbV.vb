@@ -52,7 +52,7 @@ Namespace StrTrazabilidad.StrT
 
                         ' The note's balance movements are removed before the header is stamped as
                         ' cancelled.
-                        _ST.Core.Empresa.Almacen.PorSaldos.EliminarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.AlbV, CodPedido)
+                        _ST.Core.Empresa.Almacen.PorSaldos.EliminarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.AV, CodPedido)
 
                         ' Cancellation is recorded in FECHA_ANULACION, and EstaAnulado treats a
                         ' note as cancelled only when that column holds a date.
