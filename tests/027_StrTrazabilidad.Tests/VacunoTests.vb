@@ -206,6 +206,34 @@ Public Class VacunoTests
         End Using
     End Sub
 
+    ' The lot card: a lot opened again lists its animals and shows its company, delegation, year,
+    ' series, number and state; a new lot shows its series, number and state on its first Grabar.
+    <Fact>
+    Public Sub FichaPartida_MuestraSusAnimalesYSuNumeracion()
+        Using b As New Base027
+            Dim id = Lote(b, "G58", "P")
+            b.Sql("UPDATE MV_Partidas SET Ejercicio='2026', Serie='MV', Numero=58 WHERE Id=" & id)
+            b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) SELECT 'MP', 'EMP1', '01', '" & Today.Year & "', 'MV', 0 WHERE NOT EXISTS (SELECT 1 FROM TB_CONTADORES WHERE TIPO='MP' AND SERIE='MV')")
+            Dim ficha = Function(p As Form, campos As String()) String.Join("|", campos.Select(Function(c) DirectCast(Base027.Ctl(p, c), Control).Text))
+            Dim vista = "", nueva = ""
+            b.Dialogos.Acciones("FMatVPartida") = Sub(p)
+                                                      vista = ficha(p, {"TEmpresa", "TDelega", "TEjercicio", "TSerie", "TNumero", "CoEstado"}) & "|" & DirectCast(Base027.Ctl(p, "LV"), ListView).Items.Count
+                                                      p.Close()
+                                                  End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaEditarPartida(CInt(id))
+            Assert.Equal("EMP1|01|2026|MV|58|Provisional|2", vista)
+            b.Dialogos.Acciones("FMatVPartida") = Sub(p)
+                                                      DirectCast(Base027.Ctl(p, "TTercero"), TextBox).Text = "G58"
+                                                      DirectCast(Base027.Ctl(p, "LTipoTercero"), Label).Text = "GAN"
+                                                      Base027.Clic(Base027.Ctl(p, "TSB_Grabar"))
+                                                      nueva = ficha(p, {"TSerie", "TNumero", "CoEstado"})
+                                                      p.Close()
+                                                  End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaNuevaPartida()
+            Assert.True(nueva = b.Valor("SELECT Serie || '|' || Numero FROM MV_Partidas WHERE Id=(SELECT MAX(Id) FROM MV_Partidas)") & "|Provisional" AndAlso nueva.StartsWith("MV|"), nueva & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
     ' The animal's card, Decomisos e incidencias: Hígado ticked and F3 saves Dec_Higado, shown
     ' ticked when the animal is opened again.
     <Fact>

@@ -10,6 +10,7 @@ Namespace StrTrazabilidad
                 If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return False
                 Dim r As DataRow = dt.Rows(0)
                 Dim v = Function(c As String) If(dt.Columns.Contains(c), r(c).ToString, "")
+                TEmpresa.Text = v("Empresa") : TDelega.Text = v("Delegacion") : TEjercicio.Text = v("Ejercicio")
                 TId.Text = z_Id.ToString : TSerie.Text = v("Serie") : TNumero.Text = v("Numero")
                 TTercero.Text = v("CodTercero") : TCentro.Text = v("CodCentro") : LTipoTercero.Text = v("TipoTercero")
                 LTercero.Text = _ST.Core.Empresa.Terceros.DimeNombre(TTercero.Text)

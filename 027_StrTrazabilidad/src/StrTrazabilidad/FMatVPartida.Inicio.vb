@@ -3,9 +3,9 @@ Namespace StrTrazabilidad
     Partial Public Class FMatVPartida
 
         ''' <summary>
-        ''' The lot card's start and buttons: a lot given in
-        ''' z_Id is read in, a new one starts on today's date; Grabar makes the header of a new lot
-        ''' (numbered in its series) and saves the card, and the card stays open for its animals;
+        ''' The lot card's start and buttons: a lot given in z_Id is read in with its
+        ''' animals, a new one starts on today's date; Grabar makes the header of a new lot
+        ''' (numbered in its series), saves the card and reads it back, and the card stays open for its animals;
         ''' Nuevo adds an animal line to the saved lot; Cancelar closes, OK once a lot is saved.
         ''' </summary>
         Private Sub FMatVPartida_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -20,6 +20,7 @@ Namespace StrTrazabilidad
             CoEstado.Items.AddRange({"Provisional", "En matanza", "Definitiva"})
             If z_Id <> 0 Then
                 RellenaPartida()
+                StrT.Doc.MatV.Partidas.ListaElementos(z_Id, LV)
             ElseIf Not IsDate(TFecha.Text) Then
                 TFecha.Text = Format(Today, "d")
             End If
@@ -38,7 +39,7 @@ Namespace StrTrazabilidad
                     If z_Id = 0 Then Return
                     TId.Text = z_Id.ToString
                 End If
-                PulsarGrabar()
+                If PulsarGrabar() Then RellenaPartida()
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")
             End Try
