@@ -3150,19 +3150,24 @@ CREATE TABLE TB_CABFACTC (
 
 CREATE TABLE TB_CABLIQ (
     COD_LIQ varchar(20),
+    COD_TERCERO varchar(20),
+    PARTIDA varchar(50),
+    FECHA_COMPRA datetime,
+    FECHA_MATANZA datetime,
+    IMPORTE_BASE decimal(18,4),
+    PORC_RETENCION decimal(18,4),
+    RETENCION decimal(18,4),
+    PORC_IVA decimal(18,4),
+    CUOTA_IVA decimal(18,4),
+    ID_PAGO int,
     CH_EXPORTADO bit,
     TipoMat varchar(20),
     DIVISA varchar(5),
     CAMBIO_PTS decimal(18,4),
     CAMBIO_EUR decimal(18,4),
-    PORC_RETENCION decimal(18,4),
-    PORC_IVA decimal(18,4),
     P_DTO decimal(18,4),
     IMPORTE_BRUTO decimal(18,4),
     IMPORTE_DTO decimal(18,4),
-    IMPORTE_BASE decimal(18,4),
-    RETENCION decimal(18,4),
-    CUOTA_IVA decimal(18,4),
     BASE_PTS decimal(18,4),
     BASE_EUR decimal(18,4),
     RET_PTS decimal(18,4),
@@ -3170,12 +3175,7 @@ CREATE TABLE TB_CABLIQ (
     IVA_PTS decimal(18,4),
     IVA_EUR decimal(18,4),
     PTE_PAGO decimal(18,4),
-    ID_PAGO int,
     TTE_ALBC varchar(50),
-    COD_TERCERO varchar(20),
-    PARTIDA varchar(50),
-    FECHA_COMPRA datetime,
-    FECHA_MATANZA datetime,
     BASE decimal(18,4),
     RET decimal(18,4),
     IVA decimal(18,4),
@@ -4310,11 +4310,11 @@ CREATE TABLE TB_LINFACTC (
 CREATE TABLE TB_LINLIQ (
     COD_LIQ varchar(20),
     NMLINEA int,
-    Precio decimal(18,4),
-    COD_ARTICULO varchar(20),
     UDS decimal(18,4),
     KILOS decimal(18,4),
+    COD_ARTICULO varchar(20),
     CONCEPTO varchar(100),
+    Precio decimal(18,4),
     Importe decimal(18,4),
     PRECIO_PTS decimal(18,4),
     PRECIO_EUR decimal(18,4),
@@ -4347,14 +4347,15 @@ CREATE TABLE TB_LISTA_IMPRESION (
 CREATE TABLE TB_MAQUILA (
     ID varchar(20),
     COD_ARTICULO varchar(20),
-    BRUTO decimal(18,4),
     COD_TERCERO varchar(20),
     PARTIDA varchar(20),
     FECHA datetime,
     N_ANIMAL int,
     TARA decimal(18,4),
+    BRUTO decimal(18,4),
     PRECIO_KG decimal(18,4),
     PRECIO_UD decimal(18,4),
+    TIPO_PRECIO int,
     DESTINO varchar(20),
     ID_COMPRA varchar(20),
     COD_LIQ varchar(20),
@@ -4458,8 +4459,8 @@ CREATE TABLE TB_MATANZA_CAMBIO_LIN (
 CREATE TABLE TB_MATANZA_DTOS (
     COD_ARTICULO varchar(20),
     COD_DTO varchar(20),
-    F_DESCUENTO datetime,
-    F_DESCUENTO_UD datetime
+    F_DESCUENTO varchar(255),
+    F_DESCUENTO_UD varchar(255)
 );
 
 CREATE TABLE TB_MATANZA_DTOS_EVDEBEX (
@@ -4515,8 +4516,8 @@ CREATE TABLE TB_MATANZA_PLANIFL (
 CREATE TABLE TB_MATANZA_PRE (
     COD_ARTICULO varchar(20),
     COD_TIPO varchar(20),
-    F_PRECIO datetime,
-    F_PRECIO_UD datetime
+    F_PRECIO varchar(255),
+    F_PRECIO_UD varchar(255)
 );
 
 CREATE TABLE TB_MATANZA_PRE_EVDEBEX (
@@ -5581,6 +5582,10 @@ CREATE TABLE TB_TERC_MATANZA (
     COD_TERCERO varchar(20),
     TIPO_CAMBIO_ART varchar(20),
     TIPO_COMPRA varchar(20),
+    TIPO_DTO varchar(20),
+    TIPO_PRECIOS_CANAL varchar(20),
+    CH_DTO_PP bit,
+    DTO_PP decimal(18,4),
     CH_APLICAR_DESCUENTOS bit,
     PORC_RENDIMIENTO decimal(18,4),
     INCR_VIVO varchar(50),

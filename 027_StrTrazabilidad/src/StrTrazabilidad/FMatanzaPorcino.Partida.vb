@@ -4,18 +4,15 @@ Namespace StrTrazabilidad
     ' whether it is settled, the check before buying it, the carcass price and the discounts.
     Partial Public Class FMatanzaPorcino
 
-        ''' <summary>The third party and batch typed in the form; Info gets the batch's carcass count and weight.</summary>
-        Private Function DimeTerceroPartidaActual(ByRef Tercero As String, ByRef Partida As String, ByRef Info As String) As Boolean
+        ''' <summary>The third party, batch and centre (farm) typed in the form.</summary>
+        Private Function DimeTerceroPartidaActual(ByRef Tercero As String, ByRef Partida As String, ByRef CodCentro As String) As Boolean
             Tercero = TCodTercero.Text.Trim
             Partida = TPartida.Text.Trim
             If Tercero = "" OrElse Partida = "" Then
                 MsgBox("Indique tercero y partida")
                 Return False
             End If
-            If _TablaMat <> "" Then
-                Dim v As Object() = _Sesion.Db.DimeValorCampos("SELECT COUNT(ID),SUM(BRUTO-TARA) FROM " & _TablaMat & " WHERE COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(Tercero) & " AND PARTIDA=" & _Sesion.Db.SQL.PonComillas(Partida))
-                If v IsNot Nothing Then Info = v(0) & " canales, " & v(1) & " kg"
-            End If
+            CodCentro = TCentro.Text.Trim
             Return True
         End Function
 
