@@ -67,7 +67,7 @@ Namespace StrTrazabilidad
             Dim W As String = " WHERE COD_FACTURA=" & _Sesion.Db.SQL.PonComillas(CodFra)
             Select Case TabControlPie.SelectedIndex
                 Case 0 : SW.Form.Control.LV.RellenaLV(LVResumen, _Sesion.Db.DataTable("SELECT * FROM " & TablaRes & W, Nothing, "Table", False))
-                Case 1 : SW.Form.Control.LV.RellenaLV(LVVencimientos, _Sesion.Db.DataTable("SELECT LINEA,VENCIMIENTO,IMPORTE,DIVISA,PAGADO,DESCRIPCION FROM " &
+                Case 1 : SW.Form.Control.LV.RellenaLV(LVVencimientos, _Sesion.Db.DataTable("SELECT LINEA,FECHA,IMPORTE,DIVISA,IMPORTE_EUR,PAGADO,DESCRIPCION FROM " &
                                                       StrT.Doc.Fra.Vencimientos.TablaV(EsCompra) & W & " ORDER BY LINEA", Nothing, "Table", False))
             End Select
         End Sub

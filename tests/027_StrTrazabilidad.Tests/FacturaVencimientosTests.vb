@@ -1,0 +1,52 @@
+''' <summary>
+''' A sales invoice's due dates in its card (FFra: the Vencimientos tab and the FFraVencimiento
+''' dialog its buttons open), and the header a new invoice of the card stores; the customer pays
+''' at 30 and 60 days (F3060), so an invoice falls due 60 days after its date.
+''' </summary>
+Public Class FacturaVencimientosTests
+
+    ' The customer pays by F3060.
+    Private Shared Sub F3060(b As Base027, cliente As String)
+        b.Sql("DELETE FROM TB_FPAGO_LIN WHERE FORMA_PAGO='F3060'")
+        b.Sql("INSERT INTO TB_FPAGO_LIN (FORMA_PAGO, MEDIO_PAGO, DIAS_VTO, LINEA) VALUES ('F3060', 'RE', 30, 1)")
+        b.Sql("INSERT INTO TB_FPAGO_LIN (FORMA_PAGO, MEDIO_PAGO, DIAS_VTO, LINEA) VALUES ('F3060', 'RE', 60, 2)")
+        b.Sql("UPDATE TB_TERCEROS SET FORMA_PAGO='F3060' WHERE COD_TERCERO='" & cliente & "'")
+    End Sub
+
+    ' The invoice (6.05) of one of the customer's delivery notes (made as FacturacionTests makes
+    ' them), in its card.
+    Private Shared Function Ficha(b As Base027, cliente As String, ByRef fra As String) As StrTrazabilidad.FFra
+        Dim albs = DirectCast(GetType(FacturacionTests).GetMethod("DosAlbaranes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {b, cliente}), String())
+        F3060(b, cliente)
+        fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
+        Assert.NotEqual("", fra)
+        Return b.Mostrar(New StrTrazabilidad.FFra With {.EsCompra = False, .CodFra = fra})
+    End Function
+
+    ' The instalment the invoice got (its due date, 6.05 in euros) shows in the tab and in the
+    ' dialog Editar opens; a date set there is the instalment's date.
+    <Fact>
+    Public Sub Vencimiento_FechaEImporteEurEnLaPestanaYElDialogo()
+        Using b As New Base027
+            Dim fra = ""
+            Dim f = Ficha(b, "CVT1", fra)
+            DirectCast(Base027.Ctl(f, "TabControlPie"), TabControl).SelectedIndex = 1
+            Base027.Pausa()
+            Dim fila = DirectCast(Base027.Ctl(f, "LVVencimientos"), ListView).Items(0)
+            Assert.Equal(Today.AddDays(60), CDate(fila.SubItems(1).Text).Date)
+            Assert.Equal(6.05, CDbl(fila.SubItems(4).Text), 2)
+            fila.Selected = True
+            Dim visto As Date
+            b.Dialogos.Acciones("FFraVencimiento") = Sub(w)
+                                                         Dim t = DirectCast(Base027.Ctl(w, "TFecha"), DateTimePicker)
+                                                         visto = t.Value.Date
+                                                         t.Value = Today.AddDays(90)
+                                                         Base027.Clic(w.AcceptButton)
+                                                     End Sub
+            Base027.Clic(Base027.Ctl(f, "TSB_VencimientoEditar"))
+            Assert.Equal(Today.AddDays(60), visto)
+            Assert.Equal(Today.AddDays(90), CDate(b.Valor("SELECT FECHA FROM TB_FRAV_VENC WHERE COD_FACTURA='" & fra & "' AND LINEA=1")).Date)
+        End Using
+    End Sub
+
+End Class
