@@ -49,4 +49,21 @@ Public Class FacturaVencimientosTests
         End Using
     End Sub
 
+    ' Nuevo 3.02 on the invoice of 6.05: the first instalment (no payment) keeps the rest, each
+    ' in its currency and in euros.
+    <Fact>
+    Public Sub Vencimiento_NuevoRepartePendienteConElPrimero()
+        Using b As New Base027
+            Dim fra = ""
+            Dim f = Ficha(b, "CVT2", fra)
+            b.Dialogos.Acciones("FFraVencimiento") = Sub(w)
+                                                         Escribir(w, "TImporte", "3.02")
+                                                         Base027.Clic(w.AcceptButton)
+                                                     End Sub
+            Base027.Clic(Base027.Ctl(f, "TSB_VencimientoNuevo"))
+            Dim v = Function(linea As Integer, c As String) CDbl(b.Valor("SELECT " & c & " FROM TB_FRAV_VENC WHERE COD_FACTURA='" & fra & "' AND LINEA=" & linea))
+            Assert.Equal({3.03, 3.03, 3.02, 3.02}, {v(1, "IMPORTE"), v(1, "IMPORTE_EUR"), v(2, "IMPORTE"), v(2, "IMPORTE_EUR")}.Select(Function(x) Math.Round(x, 2)))
+        End Using
+    End Sub
+
 End Class

@@ -120,10 +120,12 @@ Namespace SL
 
             ''' <summary>
             ''' Adds one column and its value to an "INSERT INTO T (...) VALUES (...)" statement (the
-            ''' lists may start empty). With ponerComillas the value is quoted as text, else it is
-            ''' written as given (an SQL literal; empty gives NULL).
+            ''' lists may start empty). With ponerComillas the value is quoted as text (an empty one
+            ''' leaves the column out, so it stays NULL), else it is written as given (an SQL literal;
+            ''' empty gives NULL).
             ''' </summary>
             Public Function ColocarCampoINSERT(sql As String, campo As String, valor As String, Optional ponerComillas As Boolean = True) As String
+                If ponerComillas AndAlso String.IsNullOrEmpty(valor) Then Return sql
                 ' A date that A_Fecha made is already a SQL literal (callers pass it with the default).
                 Dim v As String = If(ponerComillas AndAlso Not (valor IsNot Nothing AndAlso valor.StartsWith("CONVERT(DATETIME,")), PonComillas(valor), If(String.IsNullOrWhiteSpace(valor), "NULL", valor))
                 Dim a As Integer = sql.IndexOf("("c)
