@@ -93,6 +93,7 @@ Public Class BotonesFacturas3Tests
             Dim f = DirectCast(Base027.Abierto("FFra"), StrTrazabilidad.FFra)
             Assert.Equal("", f.CodFra)
             Escribir(f, "TTercero", "CLI3")
+            Salir(Ctrl(f, "TTercero"))
             Escribir(f, "TSerie", "MM")
             Base027.Clic(Base027.Ctl(f, "BLineas"))
             Assert.Equal("CLI3", b.Valor("SELECT COD_TERCERO FROM TB_CABFACT WHERE COD_FACTURA='" & f.CodFra & "'"))

@@ -66,4 +66,25 @@ Public Class FacturaVencimientosTests
         End Using
     End Sub
 
+    ' Facturas › Lista › Nuevo: the card's header saved (F4 to the lines) stores the customer's
+    ' name, its payment method and the due date that method gives, and the peseta rate.
+    <Fact>
+    Public Sub NuevaDesdeLaLista_CabeceraConFormaDePagoYVencimiento()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = ListaFacturas(b, "CVT3", Nothing, fra)
+            F3060(b, "CVT3")
+            Base027.Clic(Base027.Ctl(l, "TSB_Nueva"))
+            Dim f = DirectCast(Base027.Abierto("FFra"), StrTrazabilidad.FFra)
+            Escribir(f, "TTercero", "CVT3")
+            Salir(Ctrl(f, "TTercero"))
+            Escribir(f, "TSerie", "MM")
+            Assert.Equal("F3060", Texto(f, "LFormaPago"))
+            Base027.Clic(Base027.Ctl(f, "BLineas"))
+            Dim w = " FROM TB_CABFACT WHERE COD_FACTURA='" & f.CodFra & "'"
+            Assert.Equal("Cliente CVT3|F3060|166.386", b.Valor("SELECT RAZON_SOCIAL+'|'+FORMA_COBRO_PREV+'|'+CAST(CAMBIO_PTS AS VARCHAR)" & w))
+            Assert.Equal(Today.AddDays(60), CDate(b.Valor("SELECT VENCIMIENTO_PREV" & w)).Date)
+        End Using
+    End Sub
+
 End Class

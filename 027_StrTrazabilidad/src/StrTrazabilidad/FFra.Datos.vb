@@ -1,7 +1,7 @@
 Namespace StrTrazabilidad
 
     ' What FFra and its callers use: the invoice read into the
-    ' form, its header saved (a new invoice gets its code from Doc.Fra.DimeNuevoCodigo), the
+    ' form, its header saved (a new invoice is made by Doc.Fra.GrabarCabecera), the
     ' totals recalculated and the invoice printed.
     Partial Public Class FFra
 
@@ -48,18 +48,11 @@ Namespace StrTrazabilidad
                 If Not IsDate(TFecha.Text) Then MsgBox("Fecha incorrecta") : Return False
                 Dim Fecha As Date = CDate(TFecha.Text)
                 If CodFra = "" Then
-                    Dim Numero As String = ""
-                    Dim Ejercicio As String = Fecha.Year.ToString
-                    CodFra = StrT.Doc.Fra.DimeNuevoCodigo(EsCompra, CoDelegacion.Text, Ejercicio, TSerie.Text, Fecha, Numero)
-                    If CodFra = "" Then MsgBox("Error obteniendo número de fra.") : Return False
-                    Dim ins As String = "INSERT INTO " & TablaCab & "() VALUES ()"
-                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "COD_FACTURA", CodFra, True)
-                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "SERIE", TSerie.Text, True)
-                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "DELEGACION", CoDelegacion.Text, True)
-                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "EJERCICIO", Ejercicio, True)
-                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "NUMERO", Numero, False)
-                    ins = _Sesion.Db.SQL.ColocarCampoINSERT(ins, "ESTADO", "P", True)
-                    If _Sesion.Db.EjecutarSql(ins, False) <= 0 Then CodFra = "" : Return False
+                    ' The header as Nueva factura makes it: its number, the third party's name, payment
+                    ' method and due date, and the currency's rates.
+                    CodFra = StrT.Doc.Fra.GrabarCabecera(EsCompra, LDoc.Text, Fecha, CoDelegacion.Text, TSerie.Text, TTercero.Text, TCentro.Text, LTipo.Text, LDivisa.Text, 0, False, "",
+                                                         RegIvaPredefinido:=SL_TipoOperacion.Text, RefTercero:=TRefTercero.Text)
+                    If CodFra = "" Then Return False
                 End If
                 ' The rate of the invoice's currency, which its totals are worked out in.
                 Dim Cambio As Double = SL.__DB.__A_Double(LCambioEur.Text)
