@@ -150,4 +150,40 @@ Public Class ComprasTests
         End Using
     End Sub
 
+    ' Compras › MRP (XF_MRP) of December 2026, calculated: the planned production of formula CHF
+    ' (MRA1 90 + MRA2 12,45 -> MRPT 100 kg) for 200 kg consumes its raw materials, and with no
+    ' stock a purchase of each is suggested, listed in the Sugerencias de compra tab.
+    <Fact>
+    Public Sub Mrp_Calcular_SugiereComprarLasMateriasPrimasDeLaProduccion()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('MRA1','MRA2','MRPT')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO, CH_RECEPCION) VALUES ('MRA1', 'Magro', 0, 1), ('MRA2', 'Especias', 0, 1), ('MRPT', 'Chorizo', 0, 1)")
+            b.Sql("DELETE FROM MRP_Formulas WHERE Formula='CHF'")
+            b.Sql("DELETE FROM MRP_FormulasLin WHERE Formula='CHF'")
+            b.Sql("DELETE FROM MRP_Produccion WHERE Formula='CHF'")
+            b.Sql("INSERT INTO MRP_Formulas (TipoFormula, Formula, Version, Nombre, Cantidad, Ud, Estado) VALUES ('AUXILIARES', 'CHF', '1', 'Chorizo fresco', 100, 'kg', 'Vigente')")
+            b.Sql("INSERT INTO MRP_FormulasLin (TipoFormula, Formula, Version, Linea, TipoLinea, CodArticulo, Orden, Cantidad_IN, Cantidad_OUT) VALUES ('AUXILIARES', 'CHF', '1', 1, 'IN', 'MRA1', 1, 90, NULL), ('AUXILIARES', 'CHF', '1', 2, 'IN', 'MRA2', 2, 12.45, NULL), ('AUXILIARES', 'CHF', '1', 3, 'OUT', 'MRPT', 3, NULL, 100)")
+            b.Sql("INSERT INTO MRP_Produccion (Fecha, TipoFormula, Formula, Version, Cantidad, Ud) VALUES ('2026-12-10', 'AUXILIARES', 'CHF', '1', 200, 'kg')")
+            ' The customer order of 200 kg of MRPT delivered in the month.
+            b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO='PVMRP'")
+            b.Sql("DELETE FROM TB_ELEM_PEDIDO WHERE COD_PEDIDO='PVMRP'")
+            b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, COD_TERCERO, FECHA_ENTREGA) VALUES ('PVMRP', 'CMRP', '2026-12-15')")
+            b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, Peso, TIPO_PRECIO) VALUES ('PVMRP', 1, 'MRPT', 200, 0)")
+            b.Sql("INSERT INTO MRP_Cab (Nombre, Fecha, Desde, Hasta) VALUES ('MRP diciembre', '2026-12-01', '2026-12-01', '2026-12-31')")
+            Dim id = b.Valor("SELECT MAX(Id) FROM MRP_Cab")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(m.MrpMenuItem)
+            Dim x = Base027.Abierto("XF_MRP")
+            Base027.Llamar(x, "BBI_Lista_ItemClick", Nothing, Nothing)
+            Dim cab = DirectCast(DirectCast(Base027.Ctl(x, "GridCab"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            cab.FocusedRowHandle = Enumerable.Range(0, cab.RowCount).First(Function(i) cab.GetDataRow(i)("Id").ToString = id)
+            Base027.Llamar(x, "BBI_Calcular_ItemClick", Nothing, Nothing)
+            Dim movs = b.Valor("SELECT GROUP_CONCAT(CodArticulo || ':' || TipoMov || ':' || Cantidad, ' ') FROM (SELECT * FROM MRP_Mov WHERE Id=" & id & " AND CodArticulo IN ('MRA1','MRA2') ORDER BY CodArticulo, Movimiento)")
+            Assert.True(movs = "MRA1:Consumo:-180 MRA1:Sugerencia:180 MRA2:Consumo:-24.9 MRA2:Sugerencia:24.9", movs & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            DirectCast(Base027.Ctl(x, "XtraTabC"), DevExpress.XtraTab.XtraTabControl).SelectedTabPageIndex = 2
+            Dim sug = DirectCast(DirectCast(Base027.Ctl(x, "GridSugerencias"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal("MRA1 MRA2", String.Join(" ", Enumerable.Range(0, sug.RowCount).Select(Function(i) sug.GetDataRow(i)("CodArticulo").ToString)))
+        End Using
+    End Sub
+
 End Class

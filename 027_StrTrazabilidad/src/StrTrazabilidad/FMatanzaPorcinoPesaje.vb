@@ -337,7 +337,7 @@ Public Class FMatanzaPorcinoPesaje
             Else
                 Dim Acu As Integer = 0
                 For Each Fila As DataRow In _DtMultiguia.Rows
-                    Acu += Fila("NumeroAnimales").A_Integer_O
+                    Acu += Extensiones.A_Integer_O(Fila("NumeroAnimales"))
                     If Acu >= N Then
                         LGuia.Text = Fila("Guia").ToString
                         LExplotacion.Text = Fila("Explotacion").ToString

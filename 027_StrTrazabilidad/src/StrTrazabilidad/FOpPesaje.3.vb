@@ -425,7 +425,7 @@ Namespace StrTrazabilidad
                                         ' The part's PZ_OMITIR_ETI flag can suppress the label
                                         ' only for loose pieces.
                                         If _Operacion = TiposOperacion.Piezas Then
-                                            OmitirEtiqueta = cf(2).A_Boolean_O
+                                            OmitirEtiqueta = Extensiones.A_Boolean_O(cf(2))
                                         Else
                                             OmitirEtiqueta = False
                                         End If

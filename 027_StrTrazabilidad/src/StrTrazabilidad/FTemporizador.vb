@@ -222,9 +222,9 @@ Public Class FTemporizador
                 Dim Art As String = dr("COD_ARTICULO").ToString
                 ' The source keeps two implied decimals, so 12345 becomes 123.45. The same applies
                 ' to PESO_NETO and PESO_REAL.
-                Dim PesoB As Decimal = dr("PESO_BRUTO").A_Decimal_O / 100 'El punto (,) decimal lo toma como miles
-                Dim Lote As Integer = dr("LOTE").A_Integer_O
-                Dim NBultos As Integer = dr("NUM_BULTOS").A_Integer_O
+                Dim PesoB As Decimal = Extensiones.A_Decimal_O(dr("PESO_BRUTO")) / 100 'El punto (,) decimal lo toma como miles
+                Dim Lote As Integer = Extensiones.A_Integer_O(dr("LOTE"))
+                Dim NBultos As Integer = Extensiones.A_Integer_O(dr("NUM_BULTOS"))
                 Dim Fecha As Date
                 If IsDate(dr("FECHA_PROD")) Then
                     Fecha = CDate(dr("FECHA_PROD"))
@@ -238,8 +238,8 @@ Public Class FTemporizador
                     TieneFCad = True
                 End If
                 Dim SNS As String = dr("SeriePrOrigen").ToString
-                Dim PesoN As Decimal = dr("PESO_NETO").A_Decimal_O / 100
-                Dim PesoReal As Double = dr("PESO_REAL").A_Double_O / 100
+                Dim PesoN As Decimal = Extensiones.A_Decimal_O(dr("PESO_NETO")) / 100
+                Dim PesoReal As Double = Extensiones.A_Double_O(dr("PESO_REAL")) / 100
                 Dim FCadCong As Date
                 Dim TieneFCadCong As Boolean = False
                 If IsDate(dr("FECHACADCONG")) Then

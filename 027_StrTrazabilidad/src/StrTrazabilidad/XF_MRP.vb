@@ -601,7 +601,7 @@ Public Class XF_MRP
 
             ' Column 0 of a movement row is the run Id. The movement itself is identified by the
             ' composite code from DimeCodigo.
-            Dim VIdMrpMov As Integer = VFila.Item(0).A_Integer_O
+            Dim VIdMrpMov As Integer = Extensiones.A_Integer_O(VFila.Item(0))
             Dim VCodArticulo As String = VFila.Item(1).ToString
 
             Dim VCodigoMov As String = _Sesion.MRP._MrpLin._MrpMov.DimeCodigo(VFila)
@@ -628,7 +628,7 @@ Public Class XF_MRP
                 Exit Sub
             End If
 
-            Dim VIdMrp As Integer = VFila.Item(0).A_Integer_O
+            Dim VIdMrp As Integer = Extensiones.A_Integer_O(VFila.Item(0))
             Dim VCodArticulo As String = VFila.Item(1).ToString
 
             ' Yes first deletes this article's suggestion movements, so the recalculation can
@@ -666,7 +666,7 @@ Public Class XF_MRP
                 Exit Sub
             End If
 
-            Dim VIdMrpMov As Integer = VFila.Item(0).A_Integer_O
+            Dim VIdMrpMov As Integer = Extensiones.A_Integer_O(VFila.Item(0))
             Dim VCodArticulo As String = VFila.Item(1).ToString
             Dim VCodigoMov As String = _Sesion.MRP._MrpLin._MrpMov.DimeCodigo(VFila)
 
@@ -690,7 +690,7 @@ Public Class XF_MRP
                 Exit Sub
             End If
 
-            Dim VIdMrp As Integer = VFila.Item(0).A_Integer_O
+            Dim VIdMrp As Integer = Extensiones.A_Integer_O(VFila.Item(0))
             Dim VCodArticulo As String = VFila.Item(1).ToString
 
             If MsgBox("¿Está seguro? se borrarán los movimientos existentes del artículo y se crearán de nuevo", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then

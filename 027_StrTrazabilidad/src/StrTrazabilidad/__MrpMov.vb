@@ -28,7 +28,7 @@ Friend Class __MrpMov
             If campos Is Nothing Then
                 hayConversion = False
             Else
-                Dim tipoPrecio As Integer = campos(0).A_Integer_O
+                Dim tipoPrecio As Integer = Extensiones.A_Integer_O(campos(0))
                 Dim tipoUd As String = campos(1).ToString
                 If tipoUd.ToUpper = "S" Then
                     Dim UdInicial1 As String = ""
@@ -242,8 +242,8 @@ Friend Class __MrpMov
 
                 For Each dr As DataRow In dtMov.Rows
                     If nFila = 0 Then   'Actualizamos los datos del primer día (Un consumo en el próximo período)
-                        diasSeg = dr("MRP_DiasConsumoStockSeg").A_Decimal_O
-                        stockMinimo = dr("STOCK_MIN").A_Decimal_O
+                        diasSeg = Extensiones.A_Decimal_O(dr("MRP_DiasConsumoStockSeg"))
+                        stockMinimo = Extensiones.A_Decimal_O(dr("STOCK_MIN"))
                     End If
                     Dim fechaProd As Date
                     If Not IsDate(dr("FechaProd")) Then
@@ -280,7 +280,7 @@ Friend Class __MrpMov
                         Case "IN"
                             cantidad = CDec(dr("Cant_IN"))
                             'Aplicamos el % de roturas
-                            Dim porcRoturas As Decimal = dr("MRP_PorcRoturas").A_Decimal_O
+                            Dim porcRoturas As Decimal = Extensiones.A_Decimal_O(dr("MRP_PorcRoturas"))
                             If porcRoturas <> 0 Then
                                 ' Cantidad is negative here, so breakage enlarges the consumption.
                                 ' Example: -15 with 4% gives -15.6.
@@ -558,7 +558,7 @@ Friend Class __MrpMov
         sql &= " AND L.CodArticulo=" & _DB.SQL.PonComillas(codArticulo)
         Dim dr As DataRow = _DB.DimeDataRow(sql)
         If dr IsNot Nothing Then
-            Return dr(0).A_Decimal_O
+            Return Extensiones.A_Decimal_O(dr(0))
         Else
             Return 0
         End If
@@ -680,7 +680,7 @@ Friend Class __MrpMov
                 Dim cantidadF = _DB.A_Decimal(dr("CantidadFalta"))
                 Dim cantidadC = _DB.A_Decimal(dr("CantidadComprar"))
                 Dim tipoMov As String = dr("TipoMov").ToString
-                Dim chRecep As Boolean = dr("CH_RECEPCION").A_Boolean_O     'No se toca este misterio, requiere actividad del usuario para que entre el artículo.
+                Dim chRecep As Boolean = Extensiones.A_Boolean_O(dr("CH_RECEPCION"))     'No se toca este misterio, requiere actividad del usuario para que entre el artículo.
                 saldo += cantidad
                 ' A positive stockF means the running balance is below the safety stock. Example:
                 ' stockSeg 50 and saldo 20 leave 30 short.
@@ -689,12 +689,12 @@ Friend Class __MrpMov
                 ' A suggestion is only built for articles with CH_RECEPCION set. For all other
                 ' articles C stays 0 and only the balance columns are written.
                 If stockF > 0 And chRecep Then
-                    Dim minPedir As Decimal = dr("C_CANTIDAD_PEDIDO_MIN").A_Decimal_O
+                    Dim minPedir As Decimal = Extensiones.A_Decimal_O(dr("C_CANTIDAD_PEDIDO_MIN"))
                     ' The order is at least the minimum order quantity, then rounded up to whole
                     ' lots. Example: 30 short, minimum 40 and lot 12 give 40, then
                     ' Ceiling(40/12)=4 lots, so C=48.
                     C = Math.Max(stockF, minPedir)
-                    Dim lote As Decimal = dr("C_CANTIDAD_LOTE").A_Decimal_O
+                    Dim lote As Decimal = Extensiones.A_Decimal_O(dr("C_CANTIDAD_LOTE"))
                     If lote <> 0 Then
                         Dim n As Integer = CInt(Math.Ceiling(C / lote))
                         C = CDec(n) * lote
@@ -717,13 +717,13 @@ Friend Class __MrpMov
                 ' With omitirCrearSugerencias the pass only rewrites balances and order. This
                 ' keeps the second pass from adding the same suggestions again.
                 If C > 0 And Not omitirCrearSugerencias Then    'Creamos una sugerencia
-                    Dim recL As Boolean = dr("MRP_Rec_L").A_Boolean_O
-                    Dim recM As Boolean = dr("MRP_Rec_M").A_Boolean_O
-                    Dim recX As Boolean = dr("MRP_Rec_X").A_Boolean_O
-                    Dim recJ As Boolean = dr("MRP_Rec_J").A_Boolean_O
-                    Dim recV As Boolean = dr("MRP_Rec_V").A_Boolean_O
-                    Dim recS As Boolean = dr("MRP_Rec_S").A_Boolean_O
-                    Dim recD As Boolean = dr("MRP_Rec_D").A_Boolean_O
+                    Dim recL As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_L"))
+                    Dim recM As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_M"))
+                    Dim recX As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_X"))
+                    Dim recJ As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_J"))
+                    Dim recV As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_V"))
+                    Dim recS As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_S"))
+                    Dim recD As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_D"))
                     ' The receiving date is moved back to the nearest allowed delivery weekday on
                     ' or before the movement date.
                     Dim fechac As Date = DateAdd(DateInterval.Day, -dimeDias(fecha, recL, recM, recX, recJ, recV, recS, recD), fecha) 'Buscamos el primer día válido para recepcinar
