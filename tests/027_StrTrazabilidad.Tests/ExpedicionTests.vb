@@ -142,6 +142,54 @@ Public Class ExpedicionTests
     ' The order of CX1 with its two lines, served in FOpPesaje as INICIAR:EXPEDICION:PESAJE opens it
     ' for the order: one box of each line weighed on workstation 001's scale and labelled; then
     ' closed.
+    ' Pieces of one line served one after another in FOpPesaje (its row selected each time), then
+    ' one of the other line: each piece ships to its own line, and the row shows the kg still to
+    ' serve.
+    <Fact>
+    Public Sub ExpedicionPesaje_VariasPiezasDeUnaLinea_VanASuLinea()
+        Using b As New Base027
+            Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "exp-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 6.5")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                Dim f = Pedido(b, {"AX1", "4", "20"}, {"AX2", "1", "10"})
+                Dim cod = f._CodigoPedido
+                Base027.Clic(Base027.Ctl(f, "TSB_Grabar"))
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE COD_PEDIDO_VENTA='" & cod & "'")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='EX1'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido) VALUES ('EX1', 'Caja', '^XA^FD{CodArticulo} {Id}^FS^XZ')")
+                b.Dialogos.Vistos.Clear()
+                Dim resto = ""
+                b.Dialogos.Acciones("FOpPesaje") =
+                    Sub(p)
+                        Base027.Ctl(p, "StrEtiquetado1").CodigoEtiqueta = "EX1"
+                        DirectCast(Base027.Ctl(p, "CoDestino"), ComboBox).SelectedIndex = 2
+                        Dim lv = DirectCast(Base027.Ctl(p, "LVArticulos"), ListView)
+                        ' Row and weight of each piece, put on the scale one after another.
+                        For Each pieza In {({0, 8.5}), ({0, 5.25}), ({0, 4.75}), ({1, 6.5})}
+                            Dim i = CInt(pieza(0))
+                            bascula.StandardInput.WriteLine(pieza(1).ToString(Globalization.CultureInfo.InvariantCulture))
+                            lv.SelectedItems.Clear()
+                            lv.Items(i).Selected = True
+                            Base027.Pausa(50)
+                            DirectCast(Base027.Ctl(p, "CoEstado"), ComboBox).SelectedIndex = 0
+                            Base027.Clic(Base027.Ctl(Base027.Ctl(p, "Visor1"), "BPeso"))
+                            Base027.Clic(Base027.Ctl(p, "BGrabar"))
+                        Next
+                        resto = lv.Items(0).SubItems(7).Text
+                        p.Close()
+                    End Sub
+                StrTrazabilidad.StrT.Datos.Produccion.ExpedicionPesaje(cod, True)
+                Dim piezas = b.Valor("SELECT GROUP_CONCAT(LIN_PEDIDO || ':' || COD_ARTICULO, ' ') FROM (SELECT LIN_PEDIDO, COD_ARTICULO FROM ELEM_RECEPCION WHERE COD_PEDIDO_VENTA='" & cod & "' ORDER BY LIN_PEDIDO, ID)")
+                Assert.True(piezas = "1:AX1 1:AX1 1:AX1 2:AX2", piezas & " / " & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal(Format(1.5, ""), resto)
+            Finally
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ExpedicionPesaje_CajasPesadasYEtiquetadas_PasanAlAlbaranQueSeCierra()
         Using b As New Base027

@@ -426,7 +426,7 @@ Partial Friend Class FOpPesaje
                         End If
                     Else
                         _NombreLayoutArticulos &= "_EXP"
-                        Sql = "Select COD_ARTICULO,CONCEPTO,UDS,PESO,UD_REAL,KG_REAL,SIGES_NMLINEA,DESCRIPCION FROM " & ModGlobal._ST.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(_CodPedidoVenta)
+                        Sql = "Select COD_ARTICULO,CONCEPTO,UDS,PESO,UD_REAL,KG_REAL,UDS-UD_REAL,PESO-KG_REAL,SIGES_NMLINEA,DESCRIPCION FROM " & ModGlobal._ST.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(_CodPedidoVenta)
                         Sql &= " ORDER BY SIGES_NMLINEA"
                     End If
                 Case TiposOperacion.Recepcion

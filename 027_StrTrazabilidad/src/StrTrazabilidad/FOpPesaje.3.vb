@@ -535,9 +535,9 @@ Namespace StrTrazabilidad
 
                             Dim lineaPedidoVenta As Integer = 0
                             If LVArticulos.SelectedItems.Count > 0 Then
-                                ' The sales order line is read from column 6 of the selected row,
+                                ' The sales order line is read from column 8 of the selected row,
                                 ' and defaults to 0 when no row is selected.
-                                lineaPedidoVenta = LVArticulos.SelectedItems(0).SubItems(6).Text.A_Integer
+                                lineaPedidoVenta = LVArticulos.SelectedItems(0).SubItems(8).Text.A_Integer
                             End If
 
                             Dim l3 As Boolean
