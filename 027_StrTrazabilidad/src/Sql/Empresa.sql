@@ -3924,7 +3924,7 @@ CREATE TABLE TB_ENVASES (
     FechaAnulacion datetime,
     Observacion text,
     CH_DESECHABLE bit,
-    CONTR_P_VERDE varchar(50),
+    CONTR_P_VERDE decimal(18,4),
     DIVISA varchar(5),
     PRIMARY KEY (Cod_Envase)
 );
@@ -4870,7 +4870,7 @@ CREATE TABLE TB_PED_ENVASES (
     UDS_ENTREGADAS decimal(18,4),
     UDS_DEVUELTAS decimal(18,4),
     Saldo decimal(18,4),
-    CONTR_P_VERDE varchar(50),
+    CONTR_P_VERDE decimal(18,4),
     IMP_P_VERDE decimal(18,4),
     DIVISA varchar(5),
     SALDO_PROV decimal(18,4),
