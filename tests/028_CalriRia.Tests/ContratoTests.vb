@@ -77,4 +77,32 @@ Public Class ContratoTests
         End Using
     End Sub
 
+    ' A contract window closed at another size than its own reopens at that size with its bar
+    ' shown; its Grabar button saves the contract.
+    <Fact>
+    Public Sub ReabiertoConOtroTamanoSeGrabaConSuBotonGrabar()
+        Using b As New Base
+            b.Sql("DELETE FROM ContratosCab")
+            b.Sql("DELETE FROM ContratosTipos")
+            b.Sql("INSERT INTO ContratosTipos (Tipo, Nombre, Ventas) VALUES ('ANUAL', 'Anual', 1)")
+            b.Dialogos.Acciones("frmContrato") = Sub(f)
+                                                     f.Size = New Size(900, 640)
+                                                     f.Close()
+                                                 End Sub
+            b.Core.Empresa.Contratos.WinPantallaNuevo(-1, "", Nothing, Nothing, "EsCompra=0")
+            b.Dialogos.Acciones("frmContrato") = Sub(f)
+                                                     CType(Base.Ctl(f, "TCodigo"), Control).Text = "CT2"
+                                                     CType(Base.Ctl(f, "TNombre"), Control).Text = "Reabierto"
+                                                     Base.Ctl(f, "SL_TipoContrato").ValorCodigo = "ANUAL"
+                                                     Dim barra = CType(Base.Ctl(f, "barDockControlTop"), Control)
+                                                     Dim grabar = barra.Controls.OfType(Of ToolStrip).SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)).First(Function(i) i.Text = "Grabar")
+                                                     Assert.True(barra.Height >= grabar.Owner.Bottom AndAlso f.Size = New Size(900, 640), barra.Height & " " & f.Size.ToString)
+                                                     grabar.PerformClick()
+                                                     f.Close()
+                                                 End Sub
+            b.Core.Empresa.Contratos.WinPantallaNuevo(-1, "", Nothing, Nothing, "EsCompra=0")
+            Assert.True("Reabierto" = b.Valor("SELECT Nombre FROM ContratosCab WHERE Contrato='CT2'"), String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class

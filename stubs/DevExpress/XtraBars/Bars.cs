@@ -532,7 +532,7 @@ namespace DevExpress.XtraBars
         internal void Fit()
         {
             bool vertical = Dock == System.Windows.Forms.DockStyle.Left || Dock == System.Windows.Forms.DockStyle.Right;
-            int s = 0; foreach (Control c in Controls) if (c.Visible) s += vertical ? Math.Max(c.Width, Ancho(c)) : c.Height;
+            int s = 0; foreach (Control c in Controls) if (c.Visible || c.Tag is Bar b && b.Visible) s += vertical ? Math.Max(c.Width, Ancho(c)) : c.Height;
             if (vertical) Width = s; else Height = s;
         }
         /// <summary>A vertical bar is as wide as its widest item.</summary>
@@ -594,7 +594,7 @@ namespace DevExpress.XtraBars
             foreach (var l in bar.LinksPersistInfo.Take()) bar.ItemLinks.Add(l.Item, l.BeginGroup);
             var old = bar.Strip;
             ToolStrip strip = bar == mainMenu ? new MenuStrip { AllowMerge = false } : bar == statusBar ? new StatusStrip { SizingGrip = false } : new ToolStrip { GripStyle = ToolStripGripStyle.Hidden };
-            strip.Text = bar.Text; strip.Name = bar.BarName; strip.Visible = bar.Visible; strip.Stretch = true; strip.CanOverflow = true;
+            strip.Text = bar.Text; strip.Name = bar.BarName; strip.Tag = bar; strip.Visible = bar.Visible; strip.Stretch = true; strip.CanOverflow = true;
             strip.TabStop = false;
             if (bar == statusBar) strip.LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow;
             if (bar.OptionsBar.MultiLine && bar != statusBar) strip.LayoutStyle = ToolStripLayoutStyle.Flow;

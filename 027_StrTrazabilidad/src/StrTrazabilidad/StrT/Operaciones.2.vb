@@ -188,10 +188,10 @@ Partial Public Class Operaciones
                 Dim Clave As String = "PRODUCTIVIDAD"
                 If Not SW.Form.MDI.EstaCargado(Padre, Clave, True) Then
                     Dim f As New XF_Productividad
-                    f.WindowState = FormWindowState.Maximized
                     f.Tag = Clave
                     f.MdiParent = Padre
                     f.Show()
+                    f.WindowState = FormWindowState.Maximized
                 End If
                 Return True
             End If
