@@ -17,6 +17,7 @@ using System.Collections.Generic;
 using System.Configuration;
 using System.Data;
 using System.Data.Common;
+using System.Globalization;
 using System.IO;
 using Mono.Data.Sqlite;
 
@@ -273,7 +274,7 @@ namespace SqlServerStandIn
     {
         readonly SqliteCommand _inner = new SqliteCommand();
         StandInConnection _conn;
-        string _text = "";
+        string _text = "", _columns = "";
 
         public override string CommandText { get => _text; set => _text = value ?? ""; }
         public override int CommandTimeout { get => _inner.CommandTimeout; set => _inner.CommandTimeout = value; }
@@ -306,6 +307,7 @@ namespace SqlServerStandIn
             _inner.Connection = _conn.Inner;
             _inner.Transaction = _conn.Transaction?.Inner;
             _inner.CommandText = t[0];
+            _columns = t[3];
             return t[0].Trim() != "";
         }
 
@@ -344,22 +346,30 @@ namespace SqlServerStandIn
             Setup(out var ddl);
             if (ddl) _conn.SchemaChanged();
             var r = _inner.ExecuteReader(behavior);
-            return (behavior & CommandBehavior.KeyInfo) != 0 ? (DbDataReader)r : new StandInDataReader(r);
+            return (behavior & CommandBehavior.KeyInfo) != 0 ? (DbDataReader)r : new StandInDataReader(r, _columns);
         }
     }
 
     /// <summary>The inner reader, whose schema names no key column: SQL Server's reports keys only under CommandBehavior.KeyInfo
-    /// (else DataTable.Load would make the table's key a primary key and merge the rows of a join).</summary>
+    /// (else DataTable.Load would make the table's key a primary key and merge the rows of a join).
+    /// A computed column (no declared type) is typed by its expression (TSql.ColumnTypes), not by the first row's value.</summary>
     public sealed class StandInDataReader : DbDataReader
     {
         readonly DbDataReader _r;
-        internal StandInDataReader(DbDataReader r) { _r = r; }
+        string _columns;
+        internal StandInDataReader(DbDataReader r, string columns) { _r = r; _columns = columns; }
         public override DataTable GetSchemaTable()
         {
             var t = _r.GetSchemaTable();
             if (t != null) foreach (DataRow row in t.Rows) { row["IsKey"] = false; row["IsUnique"] = false; }
+            if (t != null) for (int i = 0; i < t.Rows.Count; i++) if (Typed(i) != null) t.Rows[i]["DataType"] = Typed(i);
             return t;
         }
+
+        /// <summary>The type of a column that SQLite declares none for, by its expression; null to take the inner reader's.</summary>
+        Type Typed(int i) =>
+            i >= _columns.Length || _columns[i] == ' ' || _r.GetDataTypeName(i) != "" ? null
+            : _columns[i] == 'F' ? typeof(decimal) : _columns[i] == 'I' ? typeof(int) : typeof(string);
         public override void Close() => _r.Close();
         protected override void Dispose(bool disposing) { if (disposing) _r.Dispose(); base.Dispose(disposing); }
         public override int Depth => _r.Depth;
@@ -367,10 +377,10 @@ namespace SqlServerStandIn
         public override bool HasRows => _r.HasRows;
         public override bool IsClosed => _r.IsClosed;
         public override int RecordsAffected => _r.RecordsAffected;
-        public override object this[int i] => _r[i];
-        public override object this[string name] => _r[name];
+        public override object this[int i] => GetValue(i);
+        public override object this[string name] => GetValue(GetOrdinal(name));
         public override bool Read() => _r.Read();
-        public override bool NextResult() => _r.NextResult();
+        public override bool NextResult() { _columns = ""; return _r.NextResult(); }
         public override bool GetBoolean(int i) => _r.GetBoolean(i);
         public override byte GetByte(int i) => _r.GetByte(i);
         public override long GetBytes(int i, long o, byte[] b, int bo, int n) => _r.GetBytes(i, o, b, bo, n);
@@ -378,10 +388,10 @@ namespace SqlServerStandIn
         public override long GetChars(int i, long o, char[] b, int bo, int n) => _r.GetChars(i, o, b, bo, n);
         public override string GetDataTypeName(int i) => _r.GetDataTypeName(i);
         public override DateTime GetDateTime(int i) => _r.GetDateTime(i);
-        public override decimal GetDecimal(int i) => _r.GetDecimal(i);
+        public override decimal GetDecimal(int i) => Typed(i) == null ? _r.GetDecimal(i) : Convert.ToDecimal(GetValue(i), CultureInfo.InvariantCulture);
         public override double GetDouble(int i) => _r.GetDouble(i);
         public override System.Collections.IEnumerator GetEnumerator() => new DbEnumerator(this);
-        public override Type GetFieldType(int i) => _r.GetFieldType(i);
+        public override Type GetFieldType(int i) => Typed(i) ?? _r.GetFieldType(i);
         public override float GetFloat(int i) => _r.GetFloat(i);
         public override Guid GetGuid(int i) => _r.GetGuid(i);
         public override short GetInt16(int i) => _r.GetInt16(i);
@@ -390,8 +400,18 @@ namespace SqlServerStandIn
         public override string GetName(int i) => _r.GetName(i);
         public override int GetOrdinal(string name) => _r.GetOrdinal(name);
         public override string GetString(int i) => _r.GetString(i);
-        public override object GetValue(int i) => _r.GetValue(i);
-        public override int GetValues(object[] values) => _r.GetValues(values);
+        public override object GetValue(int i)
+        {
+            var v = _r.GetValue(i);
+            var t = Typed(i);
+            return t == null || v is DBNull || t.IsInstanceOfType(v) || (t != typeof(string) && !(v is long || v is double)) ? v : Convert.ChangeType(v, t, CultureInfo.InvariantCulture);
+        }
+        public override int GetValues(object[] values)
+        {
+            int n = Math.Min(values.Length, FieldCount);
+            for (int i = 0; i < n; i++) values[i] = GetValue(i);
+            return n;
+        }
         public override bool IsDBNull(int i) => _r.IsDBNull(i);
     }
 

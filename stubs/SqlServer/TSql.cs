@@ -33,6 +33,7 @@ namespace SqlServerStandIn
         readonly List<string> _attach = new List<string>();
         HashSet<string> _tables = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
         bool _ddl;
+        string _columns;
 
         public TSql(StandInConnection c) { _c = c; }
 
@@ -49,7 +50,7 @@ namespace SqlServerStandIn
             "STR","REPLICATE","SPACE","STUFF","OBJECT_ID","STRING_SPLIT",
             "TRY_CONVERT","TRY_CAST","PARSE","CHOOSE","EOMONTH","DATEFROMPARTS","DATENAME","OPENQUERY","OPENROWSET","PIVOT","UNPIVOT","APPLY" };
 
-        /// <summary>{translated SQL, "D" when it changes the schema, databases to attach separated by ';'}.</summary>
+        /// <summary>{translated SQL, "D" when it changes the schema, databases to attach separated by ';', types of the first SELECT's columns (ColumnTypes)}.</summary>
         public string[] Translate(string sql)
         {
             var outp = new List<string>();
@@ -62,7 +63,7 @@ namespace SqlServerStandIn
                     try { outp.AddRange(Statement(st)); }
                     catch (Exception e) when (!(e is NotSupportedException)) { throw NS("statement not understood: " + (text.Length > 80 ? text.Substring(0, 80) + "..." : text)); }
                 }
-            return new[] { string.Join(";\n", outp), _ddl ? "D" : "", string.Join(";", _attach) };
+            return new[] { string.Join(";\n", outp), _ddl ? "D" : "", string.Join(";", _attach), _columns ?? "" };
         }
 
         /// <summary>The statements of a script, each as its own T-SQL text.</summary>
@@ -276,7 +277,7 @@ namespace SqlServerStandIn
                 case "WITH": break;
                 default: throw NS(first == "" ? Text(st) : first);
             }
-            if (first == "SELECT" || first == "WITH") OrderByQualify(st);
+            if (first == "SELECT" || first == "WITH") { OrderByQualify(st); _columns = _columns ?? ColumnTypes(st); }
             return new[] { Text(st) };
         }
 
@@ -510,11 +511,11 @@ namespace SqlServerStandIn
                     return Raw("CAST(" + e + " AS INTEGER)", 'N');
                 case "BIT": return Raw("(CAST(" + e + " AS REAL)<>0)", 'N');
                 case "FLOAT": case "REAL": case "MONEY": case "SMALLMONEY":
-                    return Raw("CAST(" + e + " AS REAL)", 'N');
+                    return Raw("CAST(" + e + " AS REAL)", 'F');
                 case "DECIMAL": case "NUMERIC":
                     var ps = len == null ? new List<List<N>>() : Args(len);
                     var scale = ps.Count > 1 ? Text(ps[1]) : "0";
-                    return Raw(scale == "0" ? "CAST(ROUND(CAST(" + e + " AS REAL)) AS INTEGER)" : "ROUND(CAST(" + e + " AS REAL)," + scale + ")", 'N');
+                    return Raw(scale == "0" ? "CAST(ROUND(CAST(" + e + " AS REAL)) AS INTEGER)" : "ROUND(CAST(" + e + " AS REAL)," + scale + ")", scale == "0" ? 'N' : 'F');
             }
             throw NS("CAST/CONVERT to " + tn);
         }
@@ -703,7 +704,11 @@ namespace SqlServerStandIn
         {
             var at = Atoms(l, true);
             if (at.Count == 1) return AtomType(l, at[0]);
-            return l.Any(n => n.Kind == K.Op && n.Text == "||") ? 'T' : '\0';
+            if (l.Any(n => n.Kind == K.Op && n.Text == "||")) return 'T';
+            // Arithmetic (operands between + - * / %, a sign first) is decimal when an operand is.
+            bool Arith(int[] a) => a[0] == a[1] && l[a[0]].Kind == K.Op && (l[a[0]].Text.EndsWith("/") || "+-*%".Contains(l[a[0]].Text));
+            if (Arith(at[0])) at.RemoveAt(0);
+            return at.Count % 2 == 1 && at.Select((a, k) => Arith(a) == (k % 2 == 1)).All(x => x) && at.Any(a => AtomType(l, a) == 'F') ? 'F' : '\0';
         }
 
         char AtomType(List<N> l, int[] a)
@@ -712,7 +717,7 @@ namespace SqlServerStandIn
             switch (n.Kind)
             {
                 case K.Str: return 'T';
-                case K.Num: return 'N';
+                case K.Num: return n.Text.Contains(".") ? 'F' : 'N';
                 case K.Raw: return n.Type;
                 case K.Group: return TypeOf(n.Items);
             }
@@ -724,9 +729,9 @@ namespace SqlServerStandIn
                     {
                         int j = Next(l, i);
                         var t = j > 0 ? AtomType(l, new[] { j, j }) : '\0';
-                        if (t != '\0') return t;
+                        if (t != '\0') return t == 'N' && CaseDecimal(l, a) ? 'F' : t;
                     }
-                return '\0';
+                return CaseDecimal(l, a) ? 'F' : '\0';
             }
             if (a[1] > a[0])
             {
@@ -739,11 +744,64 @@ namespace SqlServerStandIn
                         foreach (var x in args) { var t = TypeOf(x); if (t != '\0') return t; }
                         return '\0';
                     case "GETDATE": case "DATEADD": case "TSQL_DATETIME": return 'D';
+                    case "SUM": case "AVG": case "ABS": case "ROUND": case "CEILING": case "FLOOR":
+                        var arg = Args(l[a[1]]);
+                        return arg.Count > 0 && TypeOf(arg[0]) == 'F' ? 'F' : 'N';
                 }
                 return 'N';
             }
             if (Keywords.Contains(n.Text) && n.Parts == null) return '\0';
             return _c.ColumnKind(n.Last, _tables);
+        }
+
+        /// <summary>Whether a branch (THEN, ELSE) of the CASE ... END at a is decimal: SQL Server gives the CASE the highest type of its branches.</summary>
+        bool CaseDecimal(List<N> l, int[] a)
+        {
+            var body = l.GetRange(a[0] + 1, Math.Max(0, a[1] - a[0] - 1));
+            var at = Atoms(body, true);
+            for (int k = 0; k + 1 < at.Count; k++)
+                if ((body[at[k][0]].Is("THEN") || body[at[k][0]].Is("ELSE")) && AtomType(body, at[k + 1]) == 'F') return true;
+            return false;
+        }
+
+        /// <summary>
+        /// Types of the columns of the statement's SELECT list, one a column: 'T' text, 'F' decimal, 'I' a whole number constant (int),
+        /// ' ' other or a plain column;
+        /// a UNION's later branches fill the blanks, a decimal or another type in one branch takes the int of another. "" with a * in the list. SQLite declares no type for a computed column and
+        /// its reader takes the type of the first row's value; the reader types such a column by these, as SQL Server does by its expression.
+        /// </summary>
+        string ColumnTypes(List<N> st)
+        {
+            string types = null;
+            string[] stop = { "FROM", "WHERE", "GROUP", "HAVING", "ORDER", "UNION", "EXCEPT", "INTERSECT" };
+            for (int s = 0; s < st.Count; s++)
+            {
+                if (!st[s].Is("SELECT")) continue;
+                int e = s + 1;
+                while (e < st.Count && !stop.Any(w => st[e].Is(w)) && !(st[e].Kind == K.Raw && st[e].Text.Trim().StartsWith("LIMIT"))) e++;
+                var t = new StringBuilder();
+                foreach (var c in Split(st.GetRange(s + 1, e - s - 1), K.Comma))
+                {
+                    Trim(c);
+                    if (c.Count > 0 && (c[0].Is("DISTINCT") || c[0].Is("ALL"))) c.RemoveAt(0);
+                    var at = Atoms(c, true);
+                    if (at.Count == 0 || (at.Count == 1 && (c[at[0][0]].Text == "*" || (c[at[0][0]].Parts != null && c[at[0][0]].Parts.Last() == "*")))) return "";
+                    int last = at.Count - 1, p = last - 1;
+                    var alias = c[at[last][0]];
+                    if (p >= 0 && at[last][0] == at[last][1] && alias.Kind == K.Word && alias.Parts == null && (alias.Quoted || !Keywords.Contains(alias.Text)) &&
+                        !(at[p][0] == at[p][1] && c[at[p][0]].Kind == K.Op)) at.RemoveAt(last);
+                    if (at.Count > 1 && c[at[at.Count - 1][0]].Is("AS")) at.RemoveAt(at.Count - 1);
+                    var expr = c.GetRange(at[0][0], at[at.Count - 1][1] - at[0][0] + 1);
+                    var plain = at.Count == 1 && at[0][0] == at[0][1] && expr[0].Kind == K.Word;
+                    var k = plain ? ' ' : at.Count == 1 && expr[0].Kind == K.Num && !expr[0].Text.Contains(".") ? 'I' : TypeOf(expr);
+                    t.Append(k == 'T' || k == 'F' || k == 'I' ? k : ' ');
+                }
+                if (types == null) types = t.ToString();
+                else if (types.Length == t.Length)
+                    types = new string(types.Select((x, i) => x == t[i] ? x : x == 'I' || t[i] == 'I' ? (x == 'F' || t[i] == 'F' ? 'F' : ' ') : x == ' ' ? t[i] : x).ToArray());
+                s = e - 1;
+            }
+            return types ?? "";
         }
 
         // ---------------------------------------------------------------- UPDATE ... FROM, DELETE alias FROM

@@ -112,6 +112,31 @@ Public Class FacturacionTests
         End Using
     End Sub
 
+    ' An invoice whose first VAT group (10 %) has a whole base and the second (21 %) a base with
+    ' decimals: each group's base keeps its decimals, as do the invoice's totals.
+    <Fact>
+    Public Sub Factura_BaseEnteraYBaseConDecimales_TotalesConDecimales()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            DosAlbaranes(b, "CIVA")
+            b.Sql("DELETE FROM D_Tipos_Iva WHERE TipIva='R'")
+            b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('R', 'Reducido', 10, 1.4)")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='AIVA'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TipoIvaVenta, TipoIvaCompra, TIPO_PRECIO) VALUES ('AIVA', 'Paleta', 'R', 'R', 1)")
+            Dim albv = b.ST.Core.Empresa.Docs.AlbV
+            Dim cod = albv.GrabarCabecera("V", "CIVA", "0", Today, Today, "C")
+            ' 10 ud at 2,00 (10 %) and 3 ud at 4,15 (21 %).
+            Assert.NotEqual(0, albv.GrabarLinea(cod, Today, "AIVA", "CIVA", "0", "C", "", 10, 10.0, 2.0, 10, 10.0))
+            Assert.NotEqual(0, albv.GrabarLinea(cod, Today, "AFAC", "CIVA", "0", "C", "", 3, 3.0, 4.15, 3, 3.0))
+            Assert.True(albv.Cerrar(cod, Date.Today, False, "", 0, True))
+            Dim fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(cod)
+            Assert.NotEqual("", fra)
+            Assert.Equal("12.45", b.Valor("SELECT BASE_EUR FROM TB_RESFACT WHERE COD_FACTURA='" & fra & "' AND TIPO_IVA=21"))
+            Assert.Equal("32.45", b.Valor("SELECT BASE_EUR FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Assert.Equal("37.06", b.Valor("SELECT TOTAL_EUR FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+        End Using
+    End Sub
+
     ' A purchase invoice on its own screen (as Doc.Fra opens it for a supplier's delivery note):
     ' the header is saved, with its number from the purchase series, when the lines are entered.
     <Fact>
