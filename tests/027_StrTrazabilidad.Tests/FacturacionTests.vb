@@ -113,7 +113,7 @@ Public Class FacturacionTests
     End Sub
 
     ' An invoice whose first VAT group (10 %) has a whole base and the second (21 %) a base with
-    ' decimals: each group's base keeps its decimals, as do the invoice's totals.
+    ' decimals: each group's base keeps its decimals, as do the note's and the invoice's totals.
     <Fact>
     Public Sub Factura_BaseEnteraYBaseConDecimales_TotalesConDecimales()
         Using b As New Base027
@@ -129,6 +129,7 @@ Public Class FacturacionTests
             Assert.NotEqual(0, albv.GrabarLinea(cod, Today, "AIVA", "CIVA", "0", "C", "", 10, 10.0, 2.0, 10, 10.0))
             Assert.NotEqual(0, albv.GrabarLinea(cod, Today, "AFAC", "CIVA", "0", "C", "", 3, 3.0, 4.15, 3, 3.0))
             Assert.True(albv.Cerrar(cod, Date.Today, False, "", 0, True))
+            Assert.Equal("37.06", b.Valor("SELECT TOTAL_EUR FROM TB_PEDIDOS WHERE COD_PEDIDO='" & cod & "'"))
             Dim fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(cod)
             Assert.NotEqual("", fra)
             Assert.Equal("12.45", b.Valor("SELECT BASE_EUR FROM TB_RESFACT WHERE COD_FACTURA='" & fra & "' AND TIPO_IVA=21"))
