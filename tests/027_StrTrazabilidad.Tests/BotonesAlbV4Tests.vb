@@ -66,4 +66,42 @@ Public Class BotonesAlbV4Tests
         End Using
     End Sub
 
+    ' Two closed notes of customer W42; the list's Delegación, Ejercicio, Serie and Número boxes filled
+    ' with the second's keep it alone on the headers' tab and on the lines' tab.
+    <Fact>
+    Public Sub Ventas_FiltroPorSerieNumero_DejaSoloEseAlbaran()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W42'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('W42', 'Cliente W42', 'C', 'A')")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W42A'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_VENTAS) VALUES ('W42A', 'Lomo W42', 1)")
+            If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE TIPO='AV' AND SERIE='AA'") = "0" Then
+                b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('AV', 'EMP1', '01', '9999', 'AA', 0)")
+            End If
+            Dim docs = b.ST.Core.Empresa.Docs
+            b.Sql("DELETE FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='W42')")
+            b.Sql("DELETE FROM " & docs.TablaAlbVCab & " WHERE COD_TERCERO='W42'")
+            Dim cod = ""
+            For i = 1 To 2
+                cod = docs.AlbV.GrabarCabecera("V", "W42", "0", Today, Today, "C")
+                docs.AlbV.GrabarLinea(cod, Today, "W42A", "W42", "0", "C", "", 1, 10.0, 3.0, 1, 10.0)
+                docs.AlbV.Cerrar(cod, SerieALB:="AA")
+            Next
+            Dim claves = b.Valor("SELECT SIGES_CDDELEGA || '|' || SIGES_CDEJERCI || '|' || SIGES_CDSERIE || '|' || SIGES_CDNUMERO FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='" & cod & "'").Split("|"c)
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
+            Dim l = Base027.Abierto("FAlbVLista")
+            Ctrl(l, "TCliente").Text = "W42"
+            For Each c In {"TDelega", "TEjerci", "TSerie", "TNumero"}.Zip(claves, Function(n, v) {n, v})
+                Ctrl(l, c(0)).Text = c(1)
+            Next
+            Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
+            Dim cabeceras = Enumerable.Range(0, Vista(l).RowCount).Select(Function(i) Vista(l).GetDataRow(i)("COD_PEDIDO").ToString).ToList
+            DirectCast(Base027.Ctl(l, "XtraTabControl1"), DevExpress.XtraTab.XtraTabControl).SelectedTabPageIndex = 1
+            Dim v2 = DirectCast(Base027.Ctl(l, "GridView2"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim lineas = Enumerable.Range(0, v2.RowCount).Select(Function(i) v2.GetDataRow(i)("COD_PEDIDO").ToString).ToList
+            Assert.True(cabeceras.SequenceEqual({cod}) AndAlso lineas.SequenceEqual({cod}), String.Join(",", cabeceras) & " / " & String.Join(",", lineas) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class

@@ -17,10 +17,10 @@ Namespace StrTrazabilidad
             Dim q = _Sesion.Db.SQL
             Dim f As String = ""
             f &= q.DimeFiltroSucesivo(TablaCab, "EMPRESA", TEmpresa.Text, False, False, ";")
-            f &= q.DimeFiltroSucesivo(TablaCab, "DELEGACION", TDelega.Text, False, False, ";")
-            f &= q.DimeFiltroSucesivo(TablaCab, "EJERCICIO", TEjerci.Text, False, False, ";")
-            f &= q.DimeFiltroSucesivo(TablaCab, "SERIE", TSerie.Text, False, False, ";")
-            f &= q.DimeFiltroSucesivo(TablaCab, "NUMERO", TNumero.Text, False, True, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "SIGES_CDDELEGA", TDelega.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "SIGES_CDEJERCI", TEjerci.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "SIGES_CDSERIE", TSerie.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "SIGES_CDNUMERO", TNumero.Text, False, True, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "COD_PEDIDO", TPedido.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "TIPO_TERCERO", TTipo.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "COD_TERCERO", TCliente.Text, False, False, ";")
