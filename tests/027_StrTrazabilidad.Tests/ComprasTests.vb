@@ -150,4 +150,19 @@ Public Class ComprasTests
         End Using
     End Sub
 
+    ' A purchase order of series AB (a code of 21 characters) with a line: its lines read with
+    ' the columns' declared lengths.
+    <Fact>
+    Public Sub PedidoSerieAB_SusLineasSeLeenConLaLongitudDeclarada()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'AB', 'EMP1', '01', '9999', 0, 0, 1)")
+            Dim cod = StrTrazabilidad.StrT.Doc.AlbC.GrabarCabecera(Today, Today, "PRC", "PC1", "", SerieAlbC:="AB")
+            StrTrazabilidad.StrT.Doc.AlbC.NuevaLinea(cod, 1, 2, 10, 0, 0, 0, "CANAL", "", 4, "", 0)
+            Dim lin = StrTrazabilidad.ModConsultas.ConsultaDT(b.ST.Core.dbE, "SELECT * FROM TB_ALBC_LIN WHERE COD_PEDIDO=@p0", cod)
+            Assert.Equal(21, cod.Length)
+            Assert.Equal(cod, lin.Rows(0)("COD_PEDIDO").ToString)
+        End Using
+    End Sub
+
 End Class

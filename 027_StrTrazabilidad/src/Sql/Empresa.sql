@@ -2410,7 +2410,7 @@ CREATE TABLE TB_ALBC_CAB (
     Observaciones text,
     COD_TERCERO varchar(20),
     FECHA_CIERRE datetime,
-    COD_PEDIDO_ORI varchar(20),
+    COD_PEDIDO_ORI varchar(22),
     REF_TERCERO varchar(50),
     EJERCICIO varchar(4),
     FECHA_ENTREGA datetime,
@@ -2516,7 +2516,7 @@ CREATE TABLE TB_ALBC_DET (
 );
 
 CREATE TABLE TB_ALBC_LIN (
-    COD_PEDIDO varchar(20) NOT NULL,
+    COD_PEDIDO varchar(22) NOT NULL,
     Base decimal(18,4),
     Iva decimal(18,4),
     Irpf decimal(18,4),
@@ -2572,7 +2572,7 @@ CREATE TABLE TB_ALBC_LIN (
 );
 
 CREATE TABLE TB_ALBC_RES (
-    COD_PEDIDO varchar(20),
+    COD_PEDIDO varchar(22),
     LINEA int,
     RegIva varchar(50),
     CodIva varchar(20),
@@ -3199,7 +3199,7 @@ CREATE TABLE TB_CALIDAD (
 );
 
 CREATE TABLE TB_CALIDAD_ALBC (
-    COD_PEDIDO varchar(20),
+    COD_PEDIDO varchar(22),
     NUM_LINEA int,
     APTO bit,
     CONCEPTO varchar(100),
@@ -4121,7 +4121,7 @@ CREATE TABLE TB_FPAGO_LIN (
 );
 
 CREATE TABLE TB_GASTOS_COMPRAS (
-    COD_PEDIDO varchar(20)
+    COD_PEDIDO varchar(22)
 );
 
 CREATE TABLE TB_IMPORTACION_EXCEL (
@@ -4495,7 +4495,7 @@ CREATE TABLE TB_MATANZA_PLANIF (
     PRECIO_CANAL decimal(18,4),
     P_DTO decimal(18,4),
     EsMaquila bit,
-    CodPedidoCompra varchar(20),
+    CodPedidoCompra varchar(22),
     CodPedidoMaquila varchar(20)
 );
 
