@@ -165,4 +165,44 @@ Public Class ComprasTests
         End Using
     End Sub
 
+    ' An open purchase order with a line, saved with the supplier's note number: one click on
+    ' Generar factura closes it and invoices it (the close finished, the invoice's date and the
+    ' supplier's number answered, the invoice window closed).
+    <Fact>
+    Public Sub PedidoAbierto_GenerarFacturaUnaVez_LoCierraYLoFactura()
+        Using b As New Base027
+            Datos(b)
+            ' The invoices' table names the program's start reads (ModInicio.LeerTablas).
+            GetType(LorvaRa.ModInicio).GetMethod("LeerTablas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+            If b.Valor("SELECT COUNT(*) FROM TB_CONTADORES WHERE TIPO='FPC' AND SERIE='FC'") = "0" Then
+                b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('FPC', 'EMP1', '01', '9999', 'FC', 0)")
+            End If
+            b.Sql("DELETE FROM D_Tipos_Iva WHERE TipIva='G'")
+            b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('G', 'General', 21, 5.2)")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PF', 'EMP1', '01', '9999', 0, 0, 1)")
+            Dim cod = StrTrazabilidad.StrT.Doc.AlbC.GrabarCabecera(Today, Today, "PRC", "PC1", "", SerieAlbC:="PF")
+            StrTrazabilidad.StrT.Doc.AlbC.NuevaLinea(cod, 1, 2, 10, 2, 10, 0, "CANAL", "", 4, "G", 21)
+            b.Dialogos.Acciones("FrmPreguntarFecha") = Sub(c)
+                                                          Ctrl(c, "TFecha").Text = Today.ToShortDateString
+                                                          Base027.Clic(Base027.Ctl(c, "BAceptar"))
+                                                      End Sub
+            b.Dialogos.Acciones("XF_DocCerrar") = Sub(c) Base027.Clic(Base027.Ctl(c, "BCierreTotal"))
+            Responder(b, "FP-1")
+            Dim fra = ""
+            b.Dialogos.Acciones("FFra") = Sub(f)
+                                              fra = CStr(Base027.Ctl(f, "CodFra"))
+                                              f.Close()
+                                          End Sub
+            b.Dialogos.Acciones("FAlbCEditar") = Sub(e)
+                                                     Escribir(e, "TRefTercero", "AP-7")
+                                                     Base027.Clic(Base027.Ctl(e, "TSB_Grabar"))
+                                                     Base027.Clic(Base027.Ctl(e, "TSB_GenerarFactura"))
+                                                     If e.Visible Then e.Close()
+                                                 End Sub
+            StrTrazabilidad.StrT.Doc.AlbC.PantallaEditar(cod, False, "", False)
+            Dim estado = b.Valor("SELECT CASE WHEN FECHA_CIERRE IS NULL THEN 'abierto' ELSE 'cerrado' END || ':' || COALESCE(COD_FRA,'') FROM TB_ALBC_CAB WHERE COD_PEDIDO='" & cod & "'")
+            Assert.True(fra <> "" AndAlso estado = "cerrado:" & fra, estado & " / " & fra & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class

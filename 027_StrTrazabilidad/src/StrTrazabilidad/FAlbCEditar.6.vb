@@ -384,7 +384,7 @@ Partial Friend Class FAlbCEditar
 			' The handler exits only when there are changes and saving them fails.
 			If _hayCambios Then If Not Grabar(False) Then Exit Sub
 			Call RellenaPedido()
-			If Not _EstaCerrado Then StrT.Doc.AlbC.Cerrar(_CodigoPedido, True, False, False, "", "", 0, False)
+			If Not _EstaCerrado Then _EstaCerrado = StrT.Doc.AlbC.Cerrar(_CodigoPedido, True, False, False, "", "", 0, False)
 			If _EstaCerrado Then
 				Select Case _ST.Core.Empresa.Docs.AlbC.DimeEstado(_CodigoPedido, False)
 					Case "F"
