@@ -175,10 +175,10 @@ Partial Public Class FTpv
 
                 ' A failed line only shows a message. The loop goes on, and the note is still
                 ' closed afterwards.
-                If Not ModGlobal._ST.Core.Empresa.Docs.AlbV.GrabarLinea(CodigoAlbaran, ModGlobal._ST.Core.Fecha, CodigoArticulo, TCodigoCliente.Text, LCentro.Text, LTipoTercero.Text, CodFormaPago,
+                If ModGlobal._ST.Core.Empresa.Docs.AlbV.GrabarLinea(CodigoAlbaran, ModGlobal._ST.Core.Fecha, CodigoArticulo, TCodigoCliente.Text, LCentro.Text, LTipoTercero.Text, CodFormaPago,
                                                            PvpArticulo, Kg, ImporteLinea,
                                                            PvpArticulo, Kg, PvpArticulo, Kg,
-                                                           "TPV", "", Concepto, _TPV_IvaIncluido, Linea) Then
+                                                           "TPV", "", Concepto, _TPV_IvaIncluido, Linea) = 0 Then
                     MsgBox("Error al grabar la línea " & Linea)
                 End If
 
@@ -308,6 +308,7 @@ Partial Public Class FTpv
                         Ppl = Bruto
                     End If
 
+                    Ud += 1
                     If Not StrT.Doc.Fra.NuevaLinea(False, Fecha, TablaFraVCab, TablaFraVLin, CodFactura, Ud, TipoPrecioArt, LCentro.Text, Uds, Peso, CodigoArticulo, Concepto, Referencia, Ppl, ModGlobal._ST.Core.Empresa.Moneda, 0, 0, 0, 0, CodTipoIva, PorcIva, PorcRe, 0, "", Nothing, Nothing, True, CodigoArt, "", "", _TPV_IvaIncluido, "", "", "", "") Then
                         MsgBox("Error al grabar línea " & Ud)
                     End If
