@@ -1,5 +1,6 @@
 ''' <summary>
-''' The shop till (FTpv, Ventas › TPV) selling to its generic customer.
+''' The shop till (FTpv, Ventas › TPV) selling to its generic customer, and the reception of customer
+''' returns by scanner (FDevolucion, INICIAR:DEVOLUCION).
 ''' </summary>
 Public Class TpvTests
 
@@ -90,6 +91,23 @@ Public Class TpvTests
             Assert.True(cod <> "", String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM " & b.ST.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'"))
             Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("Error al grabar"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Devolucion_IdDesconocidoYElementoVendido_SinErrores()
+        Using b As New Base027
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='EDEV000001'")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, COD_PEDIDO_VENTA, COD_CLIENTE, NUM_BULTOS, PrecioVenta) VALUES ('EDEV000001', 'ATP1', 21, 0.5, 'PV-1', 'CTPV', 1, 7.5)")
+            Dim f = b.Mostrar(New StrTrazabilidad.FDevolucion)
+            For Each id In {"NOHAY00001", "EDEV000001"}
+                Escribir(f, "TId", id)
+                Base027.Llamar(f, "TId_KeyDown", Base027.Ctl(f, "TId"), New KeyEventArgs(Keys.Enter))
+            Next
+            Assert.True(b.Dialogos.Vistos.Count = 1 AndAlso b.Dialogos.Vistos(0).Contains("No encontrado NOHAY00001"), String.Join(" / ", b.Dialogos.Vistos))
+            Dim lv = DirectCast(Base027.Ctl(f, "LV"), ListView)
+            Assert.Equal("EDEV000001", lv.Items.Cast(Of ListViewItem).Single.Text)
+            Assert.Equal(20.5, CDbl(lv.Items(0).SubItems(6).Text))
         End Using
     End Sub
 

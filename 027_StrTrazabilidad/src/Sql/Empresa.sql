@@ -4993,6 +4993,7 @@ CREATE TABLE TB_PRODUCTO_T (
     Clasificacion varchar(50),
     Provisional bit,
     LIN_PEDIDO int,
+    ArticuloExp varchar(20),
     PRIMARY KEY (ID)
 );
 

@@ -301,7 +301,7 @@ Public Class FDevolucion
             R = Elemento.DimeDatos(Id, Where, True)
             If R Is Nothing Then
                 Where = "COD_ARTICULO,COD_PEDIDO_VENTA,PESO_BRUTO-TARA,NUM_BULTOS,COD_CLIENTE,PrecioVenta,COD_ARTICULO,LIN_PEDIDO"
-                R = Elemento.DimeDatos(Id, Where, False)
+                R = Elemento.DimeDatarow(Id, Where)?.ItemArray
             End If
             If R Is Nothing Then
                 DarMensaje("No encontrado " & Id)
