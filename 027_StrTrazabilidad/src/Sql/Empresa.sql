@@ -4220,8 +4220,8 @@ CREATE TABLE TB_LINFACT (
     COD_EST2 varchar(100),
     COD_EST3 varchar(100),
     COD_EST4 varchar(100),
-    CUOTA_IVA varchar(100),
-    CUOTA_RECARGO varchar(100),
+    CUOTA_IVA decimal(18,4),
+    CUOTA_RECARGO decimal(18,4),
     DESC_CAB decimal(18,4),
     DESC_LIN decimal(18,4),
     IMPORTE_BASE decimal(18,4),
@@ -4994,6 +4994,7 @@ CREATE TABLE TB_PRODUCTO_T (
     Clasificacion varchar(50),
     Provisional bit,
     LIN_PEDIDO int,
+    ArticuloExp varchar(20),
     PRIMARY KEY (ID)
 );
 
