@@ -22,10 +22,11 @@ Namespace SW.Form
 
             ''' <summary>
             ''' Fills the list with the rows of the table (one column per table column, the first
-            ''' holding the id), emptied first unless agregar; with limpiar its columns are laid out
-            ''' anew from the table, else the list's own columns stay. Columns described in columnas
-            ''' take their format and width; when any of them sums or averages, a last row "TOTAL"
-            ''' holds those results. Returns the number of data rows.
+            ''' holding the id), emptied first unless agregar; with limpiar the columns laid out here
+            ''' from an earlier table are laid out anew from this one, while the list's own columns
+            ''' stay (each data row gets a cell per column). Columns described in columnas take their
+            ''' format and width; when any of them sums or averages, a last row "TOTAL" holds those
+            ''' results. Returns the number of data rows.
             ''' </summary>
             Public Shared Function RellenaLV(lv As WF.ListView, datos As DataTable, Optional columnas As PropiedadesColumnas() = Nothing,
                                              Optional limpiar As Boolean = True, Optional anchoMinimo As Integer = 0,
@@ -34,13 +35,14 @@ Namespace SW.Form
                 lv.BeginUpdate()
                 Try
                     If Not agregar Then lv.Items.Clear()
-                    If limpiar AndAlso Not agregar Then lv.Columns.Clear()
+                    If limpiar AndAlso Not agregar AndAlso lv.Columns.Count > 0 AndAlso Equals(lv.Columns(0).Tag, "RellenaLV") Then lv.Columns.Clear()
                     If datos Is Nothing Then Return 0
                     lv.View = WF.View.Details
                     lv.FullRowSelect = True
                     If lv.Columns.Count = 0 Then
                         For Each c As DataColumn In datos.Columns
                             Dim h = lv.Columns.Add(c.ColumnName, c.Caption)
+                            h.Tag = "RellenaLV"
                             If SL.Datos.__Tipos.__EsNumerico(c.DataType) Then h.TextAlign = WF.HorizontalAlignment.Right
                         Next
                     End If
@@ -73,6 +75,9 @@ Namespace SW.Form
                             End If
                         Next
                         If it IsNot Nothing Then
+                            Do While it.SubItems.Count < lv.Columns.Count
+                                it.SubItems.Add("")
+                            Loop
                             it.Tag = r
                             lv.Items.Add(it)
                         End If
