@@ -5722,7 +5722,7 @@ CREATE TABLE TB_TRASPASO_LIN (
 );
 
 CREATE TABLE TB_UD_TERCERO (
-    UD_REC decimal(18,4),
+    UD_REC varchar(12),
     COD_TERCERO varchar(20),
     COD_CENTRO varchar(20),
     TIPO_TERCERO varchar(20),
