@@ -289,4 +289,42 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' Element 0012026100001 weighed in production: its incidence is picked among those of production
+    ' (CH_PRODUCCION), saved with the element's id as it is and listed for it.
+    <Fact>
+    Public Sub IncidenciaDeUnElemento_SeGrabaConSuIdYSeLista()
+        Using b As New Base027
+            Const id = "0012026100001"
+            b.Sql("DELETE FROM TB_INCIDENCIAS_EVDEBEX WHERE Cod_Incidencia IN ('W77P','W77R')")
+            b.Sql("INSERT INTO TB_INCIDENCIAS_EVDEBEX (Cod_Incidencia, Incidencia, CH_PRODUCCION, CH_PESADA_RECEPCION) VALUES ('W77P', 'Hueso roto', 1, 0), ('W77R', 'Golpe', 0, 1)")
+            b.Sql("DELETE FROM TB_INCIDEN WHERE ID='" & id & "'")
+            Dim ofrecidas As String = ""
+            b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                  Dim lv = DirectCast(Base027.Ctl(g, "LV"), ListView)
+                                                  ofrecidas = String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).Where(Function(c) c.StartsWith("W77")))
+                                                  lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "W77P").Selected = True
+                                                  Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
+                                              End Sub
+            Dim registrar As Action(Of Form) = Nothing
+            registrar = Sub(i)
+                            ' Caught while its Load still has the picker open: later then.
+                            If Ctrl(i, "LIncidencia").Text = "" AndAlso Base027.Abierto("FGrDatos") IsNot Nothing Then b.Dialogos.Acciones("FrmIncidencia") = registrar : Return
+                            Ctrl(i, "TValor").Text = "2"
+                            Base027.Clic(Base027.Ctl(i, "BAceptar"))
+                            If Not i.IsDisposed Then i.Close()
+                        End Sub
+            b.Dialogos.Acciones("FrmIncidencia") = registrar
+            Dim incidencias = b.ST.Core.Empresa.Produccion.Incidencias
+            incidencias.WinPantallaRegistrarIncidencia(id, "P")
+            Assert.True("W77P" = ofrecidas, ofrecidas & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("1|P|W77P|Hueso roto|2", b.Valor("SELECT LINEA || '|' || TIPO || '|' || CODIGO || '|' || INCIDENCIA || '|' || VALOR FROM TB_INCIDEN WHERE ID='" & id & "'"))
+            incidencias.WinPantallaListaIncidencias(id, 0, "P")
+            Dim l = DirectCast(Base027.Abierto("FGridLista"), DorraLor.FGridLista)
+            Assert.True(l IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
+            Dim v = l.StrGrid.GridV
+            Assert.Equal({id & "|W77P"}, Enumerable.Range(0, v.RowCount).Select(Function(r) v.GetRowCellValue(r, "ID").ToString & "|" & v.GetRowCellValue(r, "CODIGO").ToString))
+            l.Close()
+        End Using
+    End Sub
+
 End Class

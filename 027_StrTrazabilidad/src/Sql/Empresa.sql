@@ -4131,7 +4131,7 @@ CREATE TABLE TB_IMPORTACION_EXCEL (
 );
 
 CREATE TABLE TB_INCIDEN (
-    ID int,
+    ID varchar(20),
     Tipo varchar(20),
     LINEA int,
     CODIGO varchar(20),
@@ -4164,6 +4164,7 @@ CREATE TABLE TB_INCIDENCIAS_EVDEBEX (
     PRECIO_DTO decimal(18,4),
     CH_OBLIGATORIO bit,
     CH_ALB_RECEPCION bit,
+    CH_PRODUCCION bit,
     PRIMARY KEY (Cod_Incidencia)
 );
 
