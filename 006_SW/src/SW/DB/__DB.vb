@@ -180,10 +180,11 @@ Namespace SW
             dt.Columns.Add("Campo") : dt.Columns.Add("Tabla") : dt.Columns.Add("Tipo")
             Dim lista = If(tablas, "").Split(";"c, ","c).Select(Function(t) t.Trim).Where(Function(t) t <> "").ToList
             For Each t In lista
-                Dim c As DataTable = Info.DimeCampos(t.Split(" "c)(0))
+                Dim partes = t.Split(" "c)
+                Dim c As DataTable = Info.DimeCampos(partes(0))
                 If c Is Nothing Then Continue For
                 For Each r As DataRow In c.Rows
-                    dt.Rows.Add(If(lista.Count > 1, t.Split(" "c).Last & "." & r(0).ToString, r(0).ToString), t, r(1))
+                    dt.Rows.Add(If(lista.Count > 1, partes.Last & "." & r(0).ToString, r(0).ToString), t, r(1))
                 Next
             Next
             Return __WPantalla_Seleccion(dt, "Seleccione campo", "", "", multiSeleccion, 1, "", ",")
