@@ -104,8 +104,9 @@ Partial Public Class FMain
             If MsgBox("¿Está seguro de que desea borrar el informe '" & Infor.Informe & "'?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 Exit Function
             End If
-            ' The condition is built before InformeCerrar and reused for every table.
+            ' The condition and the report's code are taken before InformeCerrar clears Infor.
             Dim sWhere As String = Infor.DimeCondicionInforme("")
+            Dim Informe As String = Infor.Informe
             InformeCerrar()
             ' Child tables are emptied before ZI_INFORMES. Only the final delete decides the
             ' result.
@@ -115,7 +116,7 @@ Partial Public Class FMain
             _db.EjecutarSql("DELETE FROM ZI_SECCIONES WHERE " & sWhere, False)
             _db.EjecutarSql("DELETE FROM ZI_ESTILOS WHERE " & sWhere, False)
             If _recursos IsNot Nothing Then
-                _recursos.Borrar(Infor.Informe, 0, 0, 0)
+                _recursos.Borrar(Informe, 0, 0, 0)
             End If
             If _db.EjecutarSql("DELETE FROM ZI_INFORMES WHERE " & sWhere, False) = 0 Then
                 Exit Function

@@ -189,21 +189,48 @@ Public Class TrabajosTests
     <Fact>
     Public Sub Inicio_MenosIAbreElInformeEnElDisenador()
         Using b As New Base
-            Const bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
-            Dim programa = GetType(FMain).Assembly
-            programa.GetType("DrameZa.ModGlobal").GetField("Gl_Configuracion", bf).SetValue(Nothing, "server=.;database=" & b.Db.Info.Database)
-            Dim app = programa.GetType("DrameZa.My.MyProject").GetProperty("Application", bf).GetValue(Nothing)
-            Dim linea = GetType(Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", bf)
-            linea.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)({"-I:CLI"}))
-            Try
-                Using f As New FMain
-                    f.Show()
-                    Dim inf = CType(GetType(FMain).GetField("Infor", bf).GetValue(f), __Informe)
-                    Assert.Equal("CLI", inf?.Informe)
-                End Using
-            Finally
-                linea.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}))
-            End Try
+            Using f = Disenador(b)
+                Dim inf = CType(GetType(FMain).GetField("Infor", bf).GetValue(f), __Informe)
+                Assert.Equal("CLI", inf?.Informe)
+            End Using
+        End Using
+    End Sub
+
+    Private Const bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+
+    ' The designer as the program starts it with -I:CLI on the test's database (its resources included).
+    Private Shared Function Disenador(b As Base) As FMain
+        Dim programa = GetType(FMain).Assembly
+        programa.GetType("DrameZa.ModGlobal").GetField("Gl_Configuracion", bf).SetValue(Nothing, "server=.;database=" & b.Db.Info.Database)
+        Dim app = programa.GetType("DrameZa.My.MyProject").GetProperty("Application", bf).GetValue(Nothing)
+        Dim linea = GetType(Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", bf)
+        linea.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)({"-I:CLI"}))
+        Try
+            Dim f As New FMain
+            f.Show()
+            Return f
+        Finally
+            linea.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}))
+        End Try
+    End Function
+
+    ' Informe › Borrar, confirmed: the report and its sections and objects are gone, and "Borrado" is said.
+    <Fact>
+    Public Sub Borrar_QuitaElInformeYSusFilas()
+        Using b As New Base
+            Using f = Disenador(b)
+                Dim dicho = ""
+                Base.Cuando("MessageBoxForm", Sub(m)
+                                                  Base.Cuando("FUtilMensajes", Sub(d)
+                                                                                   dicho = Base.Controles(d).OfType(Of Label).First.Text
+                                                                                   d.Close()
+                                                                               End Sub)
+                                                  m.DialogResult = DialogResult.Yes
+                                                  m.Close()
+                                              End Sub)
+                CType(GetType(FMain).GetProperty("MeBorrarInforme", bf).GetValue(f), ToolStripItem).PerformClick()
+                Assert.Equal("Borrado|0", dicho & "|" & b.Db.DimeValorCampo("SELECT (SELECT COUNT(*) FROM ZI_INFORMES WHERE INFORME='CLI') + (SELECT COUNT(*) FROM ZI_SECCIONES WHERE INFORME='CLI') + (SELECT COUNT(*) FROM ZI_OBJETOS WHERE INFORME='CLI')"))
+            End Using
         End Using
     End Sub
 

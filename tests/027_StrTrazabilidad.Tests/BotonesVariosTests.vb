@@ -235,6 +235,22 @@ Public Class BotonesVariosTests
         End Using
     End Sub
 
+    ' Control de tiempos › Resumen por tareas: each task's records summed under the task the
+    ' record form saved.
+    <Fact>
+    Public Sub ControlTiempos_ResumenPorTareas_SumaLasHorasDeCadaTarea()
+        Using b As New Base027
+            b.Sql("DELETE FROM TbControlTiempos")
+            b.Sql("INSERT INTO TbControlTiempos (ID, Operario, Operacion, Horas) VALUES (1, 'W57O', 'W57A', 2), (2, 'W57O', 'W57A', 1.5), (3, 'W57O', 'W57B', 4)")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "ControlDeTiemposToolStripMenuItem"))
+            Dim filas As String() = {}
+            b.Dialogos.Acciones("FGrDatos") = Sub(g) filas = DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "|" & i.SubItems(1).Text).ToArray
+            Base027.Clic(Base027.Ctl(Base027.Abierto("FControlTiempos"), "ResTareasMenuItem"))
+            Assert.True({"W57A|" & Format(3.5, "0.0000"), "W57B|" & Format(4, "0.0000")}.SequenceEqual(filas), String.Join(" / ", b.Dialogos.Vistos.Concat(filas)))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Fichas_Calidad_SolicitudKJ_Clasificador_Borrar_Rehacer_Centro_Carpeta()
         Using b As New Base027

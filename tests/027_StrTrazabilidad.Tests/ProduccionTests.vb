@@ -195,6 +195,38 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' Pesaje por tipos: each tap on the article's button weighs a new piece at the scale's weight.
+    <Fact>
+    Public Sub PesajePorTipos_CadaPiezaTomaElPesoDeLaBascula()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "pt-tipos-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 6.75")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM TB_ART_TIPOS WHERE Tipo='W90T'")
+                b.Sql("INSERT INTO TB_ART_TIPOS (Tipo, Descripcion) VALUES ('W90T', 'Costillas')")
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W90P'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_ARTICULO) VALUES ('W90P', 'Costilla', 'W90T')")
+                Dim f = PesajeProducto(b, "W90P")
+                b.Dialogos.Acciones("XF_PesajePorTipos") = Sub(x)
+                                                               Dim tipo = CerradorDialogos.Todos(x).First(Function(c) c.Name = "BTipo_0")
+                                                               If Not DirectCast(tipo, DevExpress.XtraEditors.CheckButton).Checked Then Base027.Clic(tipo)
+                                                               For i = 1 To 2
+                                                                   Base027.Clic(CerradorDialogos.Todos(x).First(Function(c) TypeOf c Is DevExpress.XtraEditors.SimpleButton AndAlso c.Tag IsNot Nothing AndAlso c.Tag.ToString = "W90P"))
+                                                               Next
+                                                               x.Close()
+                                                           End Sub
+                Base027.Llamar(f, "WPantalla_PesajePorTipos")
+                Assert.True("6.75|6.75" = b.Valor("SELECT GROUP_CONCAT(CAST(Cantidad AS TEXT), '|') FROM ELEM_RECEPCION WHERE COD_ARTICULO='W90P'"), String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal(2, Etiquetas(carpeta).Length)
+                f.Close()
+            Finally
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
     ' A weight the scale marks unstable shows the red bar and F9 refuses it, during the read and
     ' after it: no element and no label; once the weight is stable F8 / F9 save it.
     <Fact>

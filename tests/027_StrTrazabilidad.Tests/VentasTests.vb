@@ -481,4 +481,30 @@ Public Class VentasTests
         End Using
     End Sub
 
+    ' Ventas › Albaranes › Comparativos by customer, as the window manager activates the window:
+    ' each customer's closed notes of the first period (count, kg) beside those of the second.
+    <Fact>
+    Public Sub Comparativos_VentasDeDosClientesEnDosPeriodos()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO LIKE 'W90%'")
+            For Each t In {"W90A", "W90B"}
+                b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='" & t & "'")
+                b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE) VALUES ('" & t & "', 'Cliente " & t & "')")
+            Next
+            Dim empresa = b.ST.Core.Sistema.Empresa.Codigo
+            For Each p In {({"W901", "W90A", "2026-01-10", 100, 250}), ({"W902", "W90A", "2026-02-10", 40, 90}), ({"W903", "W90B", "2026-02-12", 10, 30})}
+                b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, EMPRESA, COD_TERCERO, FECHA_ENTREGA, FECHA_CIERRE, TOTAL_KGS, BASE_EUR) VALUES ('" & p(0) & "', '" & empresa & "', '" & p(1) & "', '" & p(2) & "', '" & p(2) & "', " & p(3) & ", " & p(4) & ")")
+            Next
+            Dim f = b.Mostrar(New StrTrazabilidad.FAlbVComparativos)
+            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {EventArgs.Empty})
+            DirectCast(Ctrl(f, "OTipoLista_2"), RadioButton).Checked = True
+            Escribir(f, "TFecha_0", Format(#2/1/2026#, "d")) : Escribir(f, "TFecha_1", Format(#2/28/2026#, "d"))
+            Escribir(f, "TFecha_2", Format(#1/1/2026#, "d")) : Escribir(f, "TFecha_3", Format(#1/31/2026#, "d"))
+            Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
+            Dim filas = DirectCast(Ctrl(f, "LV"), ListView).Items.Cast(Of ListViewItem).Where(Function(i) i.Text Like "W90*").
+                Select(Function(i) i.Text & "|" & i.SubItems(2).Text & "|" & i.SubItems(3).Text & "|" & i.SubItems(6).Text & "|" & i.SubItems(7).Text).ToArray
+            Assert.True({"W90A|1|" & Format(40, "0.00") & "|1|" & Format(100, "0.00"), "W90B|1|" & Format(10, "0.00") & "||"}.SequenceEqual(filas), String.Join(" / ", b.Dialogos.Vistos.Concat(filas)))
+        End Using
+    End Sub
+
 End Class

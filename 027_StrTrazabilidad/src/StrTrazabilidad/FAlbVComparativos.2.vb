@@ -41,7 +41,7 @@ Partial Public Class FAlbVComparativos
         Me.Close()
     End Sub
     Private Sub FAlbVComparativos_Activated _
-    (ByVal Sender As Object, ByVal e As System.EventArgs)
+    (ByVal Sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Try
             ' Activated fires every time the form regains focus, so the flag makes it maximise
             ' only the first time.
@@ -52,7 +52,7 @@ Partial Public Class FAlbVComparativos
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub FAlbVComparativos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub FAlbVComparativos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             Select Case e.KeyCode
                 ' F5 refreshes the list. Any exception is ignored so the key never raises an error
@@ -65,7 +65,7 @@ Partial Public Class FAlbVComparativos
         End Try
     End Sub
     Private Sub FAlbVComparativos_Load _
-        (ByVal sender As System.Object, ByVal e As System.EventArgs)
+        (ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             SW.Form.__Eventos.ColocarEventosSeleccionarF12(TFecha_0)
             SW.Form.__Eventos.ColocarEventosSeleccionarF12(TFecha_1)

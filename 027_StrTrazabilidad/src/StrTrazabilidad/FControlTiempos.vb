@@ -61,7 +61,7 @@ Public Class FControlTiempos
             Resultado &= _Sesion.Db.SQL.DimeFiltroSucesivo("CT", "CreadoPuesto", Me.TPuesto.Text, False, False, ";")
             Resultado &= _Sesion.Db.SQL.DimeFiltroSucesivo("CT", "Grupo", Me.TGrupo.Text, False, False, ";")
             Resultado &= _Sesion.Db.SQL.DimeFiltroSucesivo("CT", "Operario", Me.TOperario.Text, False, False, ";")
-            Resultado &= _Sesion.Db.SQL.DimeFiltroSucesivo("CT", "Tarea", Me.TTarea.Text, False, False, ";")
+            Resultado &= _Sesion.Db.SQL.DimeFiltroSucesivo("CT", "Operacion", Me.TTarea.Text, False, False, ";")
 
             Resultado &= _Sesion.Db.SQL.CondicionFechas("CT.FechaInicio", Me.TFechaDesde.Text, Me.TFechaHasta.Text, True, False)
             Resultado &= _Sesion.Db.SQL.CondicionFechas("CT.FechaFin", Me.TFechaFinDesde.Text, Me.TFechaFinHasta.Text, True, False)
@@ -216,7 +216,7 @@ Public Class FControlTiempos
     Private Function ListadoResumen(ByVal Campo As String) As Boolean
         Try
             ' Campo is placed into SELECT, GROUP BY and ORDER BY as written. The only callers here
-            ' pass the fixed column names Grupo, Operario and Tarea.
+            ' pass the fixed column names Grupo, Operario and Operacion.
             Dim Sql As String = "SELECT " & Campo & ",SUM(Horas) AS TotalHoras" _
             & " FROM " & _Sesion.Db.SQL.ColocarPrefijoTabla("TbControlTiempos") & " CT"
             Dim Filtro As String = DimeFiltro()
@@ -323,7 +323,7 @@ Public Class FControlTiempos
     End Sub
     'Resumen por Tareas
     Private Sub ResTareasMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ResTareasMenuItem.Click
-        Call ListadoResumen("Tarea")
+        Call ListadoResumen("Operacion")
     End Sub
     ' Operaciones
     Private Sub OperacionesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OperacionesToolStripMenuItem.Click

@@ -209,7 +209,7 @@ Namespace StrTrazabilidad
             Return True
         End Function
 
-        ''' <summary>Checks that what a weighing needs is there: article, date, for receptions the delivery note, and a weight when the scale's last read gave none.</summary>
+        ''' <summary>Checks that what a weighing needs is there: article, date, for receptions the delivery note, and a weight when the scale gives none.</summary>
         Private Function ComprobarDatos() As Boolean
             If TCodArticulo.Text = "" OrElse LNombreArticulo.Text = "" Then
                 MsgBox("Indique el artículo") : TCodArticulo.Focus() : Return False
@@ -223,6 +223,8 @@ Namespace StrTrazabilidad
             If CoEstado.Visible AndAlso CoEstado.Text = "" Then
                 MsgBox("Indique el estado") : CoEstado.Focus() : Return False
             End If
+            ' A weighing with no weight yet (the visor is cleared after each save) takes the scale's reading first, unless a read is going on or gave none.
+            If Not _PesoNoLeido AndAlso Visor1.PesoBrutoVisor = 0 AndAlso _ST.Core.Utilidades.Basculas.NumBasculaActual > 0 Then ColocaPeso()
             If _PesoNoLeido AndAlso Visor1.PesoBrutoVisor = 0 Then
                 MsgBox("Peso inestable o sin leer: vuelva a pesar") : Return False
             End If
