@@ -202,10 +202,15 @@ Partial Public Class __Maestro
 
     ''' <summary>The code of a record (code fields joined by commas) from its id.</summary>
     Public Function DimeCodigo(id As Integer) As String
+        Return DimeCodigo(Condicion(id))
+    End Function
+
+    ''' <summary>The code of the record that meets the condition (as its deletes receive it).</summary>
+    Public Function DimeCodigo(condicionUnica As String) As String
         If CamposCodigo.Length = 0 Then Return ""
-        Dim v As Object() = ValorCampos(id, CampoCodigo, False)
-        If v Is Nothing Then Return ""
-        Return String.Join(",", v.Select(Function(x) Texto(x)))
+        Dim dr As DataRow = Registro_C(condicionUnica, False, CampoCodigo)
+        If dr Is Nothing Then Return ""
+        Return String.Join(",", dr.ItemArray.Select(Function(x) Texto(x)))
     End Function
 
     Public Function DimeNombre(codigo As String) As String
@@ -302,11 +307,14 @@ Partial Public Class __Maestro
         Return ok
     End Function
 
+    ' A record that is not there is not deleted (Borrar_C lets a condition meet none, as a master's dependants).
     Public Overridable Function Borrar(Codigo As String) As Boolean
+        If TablaBorrado = "" AndAlso Not Existe(Codigo, False) Then Return False
         Return Borrar_C(Condicion(Codigo))
     End Function
 
     Public Overridable Function Borrar(Id As Integer) As Boolean
+        If TablaBorrado = "" AndAlso Not Existe(Id, False) Then Return False
         Return Borrar_C(Condicion(Id))
     End Function
 

@@ -138,8 +138,6 @@ Partial Public Class __Core
         End Class
         Partial Public Class __ProduccionElementos : Inherits NorsaNia.__Maestro
             Public Property GuardarElementosBorrados As Boolean = True
-            ''' <summary>Table the deletions go to while it is set (another table of elements than Tabla).</summary>
-            Public Property TablaBorrado As String = ""
             Public Overrides Function Borrar_C(condicionUnica As String) As Boolean
                 If TablaBorrado = "" OrElse TablaBorrado = Tabla Then Return MyBase.Borrar_C(condicionUnica)
                 Return _DB.EjecutarSql("DELETE FROM " & TablaBorrado & " WHERE " & condicionUnica, False) > 0

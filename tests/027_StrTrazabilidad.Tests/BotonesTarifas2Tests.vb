@@ -53,6 +53,26 @@ Public Class BotonesTarifas2Tests
         End Using
     End Sub
 
+    ' Histórico with no article given: the articles asked for ("hl"), both picked in the selection
+    ' window, show HL1's four prices (HLA's three and HLB's one); no date limit.
+    <Fact>
+    Public Sub Historico_DosArticulosElegidos_MuestranSusPrecios()
+        Using b As New Base027
+            Dim f = Tarifas(b)
+            Escribir(f, "TArticulo", "")
+            b.Dialogos.Acciones("Form") = Sub(w) Responder(w, If(CerradorDialogos.Todos(w).OfType(Of Label).Any(Function(l) l.Text.Contains("Articulos")), "hl", ""))
+            b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                    DirectCast(Base027.Ctl(s, "Grid"), DataGridView).SelectAll()
+                                                    Base027.Clic(Base027.Ctl(s, "BAceptar"))
+                                                End Sub
+            Base027.Clic(Base027.Ctl(f, "HistóricoToolStripMenuItem"))
+            Dim h = DirectCast(Base027.Abierto("FGridLista"), DorraLor.FGridLista)
+            Assert.True(h IsNot Nothing, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(4, h.StrGrid.GridV.RowCount)
+            h.Close()
+        End Using
+    End Sub
+
     ' Without TARIFAS_EDITAR, or answered No, nothing moves.
     <Fact>
     Public Sub LimpiarTabla_SinPermisoOCancelado_NoMueveNada()

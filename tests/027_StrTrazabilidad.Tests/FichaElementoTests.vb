@@ -100,6 +100,20 @@ Public Class FichaElementoTests
         End Using
     End Sub
 
+    ' A tare typed (0,5 to 0,9) is saved with the nets and quantities it gives: 12,5 - 0,9 = 11,6.
+    <Fact>
+    Public Sub Editar_LaTaraCambiada_GrabaElNetoQueMuestra()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("UPDATE ELEM_RECEPCION SET TIPO_PR=0, CantidadOrigen=12, NetoOrigen=12 WHERE ID='" & IdElem & "'")
+            Editar(b, Sub(f)
+                          Ctrl(f, "TTara").Text = (0.9).ToString
+                          Base027.Clic(Base027.Ctl(f, "BAceptar"))
+                      End Sub)
+            Assert.Equal("12.5|0.9|11.6|11.6", b.Valor("SELECT PESO_BRUTO || '|' || TARA || '|' || ROUND(CantidadOrigen, 2) || '|' || ROUND(NetoOrigen, 2) FROM ELEM_RECEPCION WHERE ID='" & IdElem & "'"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Botones_AbrenElOrigen_ElElementoDeOrigen_LaPartida_SuLinea_CopianElId_YAbrenSuPantalla_YLosDatosProcesados()
         Using b As New Base027

@@ -631,7 +631,7 @@ Module ModInicio
                                 Dim Formato As String = SL.Datos.VCad(Param, ":")
                                 Dim Informe As String = SL.Datos.VCad(Param, ":")
                                 Dim UsarDatosProcedencia As Boolean = SL.Datos.VCad(Param, ":").A_Boolean
-                                If _ST.Core.Empresa.ProduccionAgrupaciones.CerrarPalet(Sscc, CodPedVenta, CodArt, Ean13_FechaCad, UsarDatosProcedencia, Formato, Informe, True, False) Then
+                                If _ST.Core.Empresa.ProduccionAgrupaciones.CerrarPalet(Sscc, False, CodPedVenta, CodArt, Ean13_FechaCad, UsarDatosProcedencia, Formato, Informe, True) Then
                                     SW.Util.DarMensaje("Fin eti pale")
                                 Else
                                     SW.Util.DarMensaje("Error eti pale")

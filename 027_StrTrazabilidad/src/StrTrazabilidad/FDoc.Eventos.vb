@@ -43,6 +43,7 @@ Partial Public Class FDoc
                         .Cells(_ColLinea).Value = Dr("Linea")
                         .Cells(_ColOrden).Value = Dr("Orden")
                         .Cells(_ColCodigo).Value = Dr("CodArticulo")
+                        .Cells(_ColNombre).Value = _ST.Core.Empresa.Articulos.DimeNombre(Dr("CodArticulo").ToString)
                         .Cells(_ColDescripcion).Value = Dr("Concepto")
                         .Cells(_ColUnidades).Value = Dr("Unidades")
                         .Cells(_ColTipoUd).Value = Dr("TipoUd")
@@ -363,6 +364,16 @@ Partial Public Class FDoc
         If Not LUltPrecio.Visible Then Exit Sub
         Dim P = Function(Centro As String) If(_EsCompra, Doc.AlbC.DimeUltimoPrecio(Art, "", TTercero.Text, Centro), Doc.AlbV.DimeUltimoPrecio(Art, "", TTercero.Text, Centro))
         LUltPrecio.Text = Format(P(TCentro.Text), "0.00") & " / " & Format(P(""), "0.00")
+    End Sub
+
+    ''' <summary>An article typed in a line shows its name and takes its VAT type (the document's purchase or sale one).</summary>
+    Private Sub StrGrLineas_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles StrGrLineas.CellEndEdit
+        If _Rellenando OrElse e.ColumnIndex <> _ColCodigo Then Exit Sub
+        With StrGrLineas.StrGr.Rows(e.RowIndex)
+            Dim Art As String = If(.Cells(_ColCodigo).Value, "").ToString
+            .Cells(_ColNombre).Value = _ST.Core.Empresa.Articulos.DimeNombre(Art)
+            .Cells(_ColTipIva).Value = _ST.Core.Empresa.Articulos.DimeTipoIva(_EsCompra, Art)
+        End With
     End Sub
 
     ''' <summary>

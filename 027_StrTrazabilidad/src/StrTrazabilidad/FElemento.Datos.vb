@@ -36,6 +36,8 @@ Namespace StrTrazabilidad
                 Dim Campos As String() = Nothing, Valores As Object() = Nothing
                 _FormDatos.AsignarValores(Me, z_Tabla, _Sesion.Db, Campos, Valores)
                 If Campos IsNot Nothing Then _Sesion.Db.Actualizar(z_Tabla, "ID=" & _Sesion.Db.SQL.PonComillas(Id), Campos, Valores)
+                ' The nets and quantities follow the gross and tare saved, as the weighings leave them.
+                If Campos IsNot Nothing AndAlso z_Tabla = "ELEM_RECEPCION" Then _ST.Core.Empresa.ProduccionElementos.CorrigePesos("ID=" & _Sesion.Db.SQL.PonComillas(Id))
                 DialogResult = DialogResult.OK
                 Close()
             Catch ex As Exception

@@ -144,11 +144,11 @@ Namespace SL
             ''' " AND (campo=v1 OR campo=v2 ...)" for a list of values separated by separador.
             ''' comodines: values with % or _ go by LIKE; esNumero: values unquoted and "a-b" a
             ''' range; igual=False: each value matches as a part (LIKE '%v%'); an empty item matches
-            ''' NULL or '' unless omitirVacios. An empty list gives "".
+            ''' NULL or '' unless omitirVacios. An empty list or "*" (all) gives "".
             ''' </summary>
             Public Function DimeFiltroSucesivo(tabla As String, campo As String, valor As String, Optional comodines As Boolean = False, Optional esNumero As Boolean = False,
                                                Optional separador As String = ";", Optional omitirVacios As Boolean = True, Optional igual As Boolean = True) As String
-                If String.IsNullOrWhiteSpace(valor) Then Return ""
+                If String.IsNullOrWhiteSpace(valor) OrElse valor.Trim = "*" Then Return ""
                 If String.IsNullOrEmpty(separador) Then separador = ";"
                 Dim col As String = If(String.IsNullOrEmpty(tabla), campo, tabla & "." & campo)
                 Dim partes As New List(Of String)

@@ -138,9 +138,10 @@ Namespace SW
         End Function
 
         ''' <summary>The selection window over SELECT campos FROM tablas WHERE condicion ORDER BY orden; filtro is matched (LIKE) against camposFiltro.</summary>
-        Public Function WPantalla_Seleccion(campos As String, tablas As String, condicion As String, agrupacion As String, orden As String, camposFiltro As String, filtro As String,
-                                            titulo As String, multiSeleccion As Boolean, columnas As Integer, sepCampos As String, sepFilas As String,
-                                            x As Integer, y As Integer, maxFilas As Integer, maximizar As Boolean) As String
+        Public Function WPantalla_Seleccion(campos As String, tablas As String, Optional condicion As String = "", Optional agrupacion As String = "", Optional orden As String = "",
+                                            Optional camposFiltro As String = "", Optional filtro As String = "", Optional titulo As String = "", Optional multiSeleccion As Boolean = True,
+                                            Optional columnas As Integer = 1, Optional sepCampos As String = "~", Optional sepFilas As String = ";",
+                                            Optional x As Integer = 0, Optional y As Integer = 0, Optional maxFilas As Integer = 2000, Optional maximizar As Boolean = False) As String
             Dim where As New List(Of String)
             If Not String.IsNullOrWhiteSpace(condicion) Then where.Add("(" & condicion & ")")
             If Not String.IsNullOrWhiteSpace(filtro) AndAlso Not String.IsNullOrWhiteSpace(camposFiltro) Then
