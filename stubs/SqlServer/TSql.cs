@@ -312,11 +312,13 @@ namespace SqlServerStandIn
         void Rewrite(List<N> l)
         {
             foreach (var n in l) if (n.Kind == K.Group) Rewrite(n.Items);
+            bool xml = false;
             for (int i = 0; i < l.Count; i++)
             {
                 var n = l[i];
                 if (n.Kind == K.Word && n.Parts != null) MapName(n);
                 else if (n.Kind == K.Word && n.Text.StartsWith("#")) throw NS("temporary table " + n.Text);
+                else if (n.Is("FOR") && Next(l, i) > 0 && l[Next(l, i)].Is("XML") && XmlPath(l, i)) { l.RemoveRange(i, l.Count - i); xml = true; }
                 else if (n.Kind == K.Word && (n.Is("FOR") && Next(l, i) > 0 && l[Next(l, i)].Is("XML") || n.Is("OUTPUT") || n.Is("APPLY") || n.Is("PIVOT") || n.Is("UNPIVOT")))
                     throw NS(n.Text.ToUpperInvariant() + (n.Is("FOR") ? " XML" : ""));
                 else if (n.Is("OPTION") && Next(l, i) > 0 && l[Next(l, i)].Kind == K.Group) { l.RemoveRange(i, Next(l, i) - i + 1); i--; } // query hints
@@ -338,6 +340,47 @@ namespace SqlServerStandIn
             DateLiterals(l);
             Chains(l, false);
             Chains(l, true);
+            if (xml) ForXmlPath(l);
+        }
+
+        /// <summary>Whether FOR at i ends the statement as FOR XML PATH('').</summary>
+        static bool XmlPath(List<N> l, int i)
+        {
+            int p = Next(l, Next(l, i)), g = p < 0 ? -1 : Next(l, p);
+            return g > 0 && l[p].Is("PATH") && l[g].Kind == K.Group && Text(l[g].Items) == "''" && Next(l, g) < 0;
+        }
+
+        /// <summary>
+        /// SELECT ... FOR XML PATH(''): one text of the rows in turn, each column's value with &amp; &lt; &gt; encoded and wrapped
+        /// in an element named by its alias (a plain column by its name, an unnamed expression in none); a NULL value is left out.
+        /// </summary>
+        void ForXmlPath(List<N> l)
+        {
+            int s = Find(l, 0, "SELECT"), f = Find(l, s, "FROM"), e = f < 0 ? l.Count : f;
+            if (s < 0 || l[Next(l, s)].Is("DISTINCT")) throw NS("FOR XML");
+            var cols = Split(l.GetRange(s + 1, e - s - 1), K.Comma);
+            var rows = new List<string>();
+            foreach (var c in cols)
+            {
+                Trim(c);
+                var at = Atoms(c, true);
+                var a = c[at[at.Count - 1][0]];
+                string tag = null;
+                if (at.Count > 1 && at[at.Count - 1][0] == at[at.Count - 1][1] && a.Kind == K.Word && a.Parts == null && (a.Quoted || !Keywords.Contains(a.Text)) &&
+                    !(at[at.Count - 2][0] == at[at.Count - 2][1] && c[at[at.Count - 2][0]].Kind == K.Op))
+                {
+                    tag = N.Bare(a.Text);
+                    c.RemoveRange(at[at.Count - 1][0], c.Count - at[at.Count - 1][0]);
+                    Trim(c);
+                    if (c[c.Count - 1].Is("AS")) c.RemoveAt(c.Count - 1);
+                }
+                else if (at.Count == 1 && a.Kind == K.Word && !Keywords.Contains(a.Text)) tag = a.Last;
+                var v = "replace(replace(replace(" + Text(c) + ",'&','&amp;'),'<','&lt;'),'>','&gt;')";
+                if (tag != null) v = "'<" + tag + ">'||" + v + "||'</" + tag + ">'";
+                rows.Add(cols.Count > 1 ? "ifnull(" + v + ",'')" : v);
+            }
+            l.RemoveRange(s + 1, e - s - 1);
+            l.Insert(s + 1, Raw(" group_concat(" + string.Join("||", rows) + ",'') ", 'T'));
         }
 
         /// <summary>db..t and db.dbo.t: the table itself in the current database, db.t (attached) in another; dbo.t: t.</summary>

@@ -453,7 +453,8 @@ CREATE TABLE EDI_Casacion (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
-    Fecha datetime
+    Fecha datetime,
+    Tipo varchar(1)
 );
 
 CREATE TABLE EDI_CasacionSGI (
@@ -470,11 +471,11 @@ CREATE TABLE EDI_RecAdvCab (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
-    IdCasacion int,
-    IdCabecera int,
+    IdCasacion int DEFAULT 0,
+    IdCabecera varchar(10),
     FechaRec datetime,
-    NumAlbaran int,
-    NumPedido int,
+    NumAlbaran varchar(35),
+    NumPedido varchar(35),
     NumConfirmacion varchar(35),
     Original bit,
     FechaDoc datetime,
