@@ -238,6 +238,82 @@ Public Class ComprasTests
             StrTrazabilidad.StrT.Doc.AlbC.PantallaEditar(cod, False, "", False)
             Dim estado = b.Valor("SELECT CASE WHEN FECHA_CIERRE IS NULL THEN 'abierto' ELSE 'cerrado' END || ':' || COALESCE(COD_FRA,'') FROM TB_ALBC_CAB WHERE COD_PEDIDO='" & cod & "'")
             Assert.True(fra <> "" AndAlso estado = "cerrado:" & fra, estado & " / " & fra & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            ' The invoice's number is whole and its line's VAT (21 % of 40) a number in any culture.
+            Dim r = StrTrazabilidad.ModConsultas.ConsultaDT(b.ST.Core.dbE, "SELECT C.NUMERO, L.CUOTA_IVA FROM TB_CABFACTC C JOIN TB_LINFACTC L ON L.COD_FACTURA=C.COD_FACTURA WHERE C.COD_FACTURA=@p0", fra).Rows(0)
+            Assert.False(TypeOf r("NUMERO") Is Decimal OrElse TypeOf r("NUMERO") Is String)
+            Assert.Equal(8.4D, r("CUOTA_IVA"))
+        End Using
+    End Sub
+
+    ' A piece of 12,5 kg received without an order (the reception's line writer) of an article bought
+    ' at 10 % VAT, in the Spanish culture: the note's VAT is 10 % of its base.
+    <Fact>
+    Public Sub RecepcionSinPedido_ArticuloAl10_ElAlbaranCarga10PorCiento()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("DELETE FROM D_Tipos_Iva WHERE TipIva='R'")
+            b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('R', 'Reducido', 10, 1.4)")
+            b.Sql("UPDATE ARTICULOS SET TIPOIVACOMPRA='R' WHERE Cod_Articulo='CANAL'")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PV', 'EMP1', '01', '9999', 0, 0, 1)")
+            Dim cod = StrTrazabilidad.StrT.Doc.AlbC.GrabarCabecera(Today, Today, "PRC", "PC1", "", SerieAlbC:="PV")
+            Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+            Try
+                StrTrazabilidad.StrT.Doc.AlbC.IncrementarLinea(cod, 0, "CANAL", 12.5, PrecioDiv:=8)
+                b.ST.Core.Empresa.Docs.AlbC.Calcular(cod, 0, 0, True)
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = cultura
+            End Try
+            Dim totales = b.Valor("SELECT BASE_DIV || '|' || IVA_DIV FROM TB_ALBC_CAB WHERE COD_PEDIDO='" & cod & "'")
+            Assert.True(totales = "100|10", totales & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' A piece of 12,5 kg received on an order through the element's own insert (its origin id left
+    ' empty): the reception's break-down lists its article with its weight.
+    <Fact>
+    Public Sub Desglose_PiezaRecibida_SeListaConSuPeso()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='DSG0000001'")
+            b.ST.Core.Empresa.ProduccionElementos.Nuevo({"ID", "COD_ARTICULO", "Origen", "CodPedidoCompra", "PESO_BRUTO", "TARA", "ID_INICIAL"}, {"DSG0000001", "CANAL", "Recepcion", "DSG-1", 12.5, 0, ""})
+            Dim f = b.Mostrar(New StrTrazabilidad.FRecepcionDesglose)
+            Ctrl(f, "LPedido_0").Text = "DSG-1"
+            Dim lv = DirectCast(Base027.Ctl(f, "LV"), ListView)
+            Assert.True(lv.Items.Count = 1 AndAlso lv.Items(0).Text = "CANAL", String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(12.5, SL.__DB.__A_Double(lv.Items(0).SubItems(2).Text))
+            f.Close()
+        End Using
+    End Sub
+
+    ' An order approved in FAlbCEditar with Firmar: a wrong PIN says PIN incorrecto and signs
+    ' nothing; the user's PIN signs it (S_PIN of the system database).
+    <Fact>
+    Public Sub AprobacionPorPin_ElPinCorrectoFirmaYElErroneoNo()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PN', 'EMP1', '01', '9999', 0, 0, 1)")
+            Dim cod = StrTrazabilidad.StrT.Doc.AlbC.GrabarCabecera(Today, Today, "PRC", "PC1", "", SerieAlbC:="PN")
+            Dim sis = b.ST.Core.dbComunes
+            sis.EjecutarSql("UPDATE S_Usuarios SET Pin='2468' WHERE Usuario='ADMIN'", False)
+            Dim mensajes As New List(Of String)
+            b.Dialogos.Acciones("FListaMensajes") = Sub(l)
+                                                        mensajes.AddRange(DirectCast(Base027.Ctl(l, "Lista"), ListBox).Items.Cast(Of Object).Select(Function(x) x.ToString))
+                                                        l.Close()
+                                                    End Sub
+            b.Dialogos.Acciones("FAlbCEditar") = Sub(e)
+                                                     For Each pin In {"1111", "2468"}
+                                                         b.Dialogos.Acciones("Form") = Sub(w) Responder(w, pin)
+                                                         Base027.Clic(Base027.Ctl(e, "BFirmar"))
+                                                         Base027.Pausa()
+                                                     Next
+                                                     e.Close()
+                                                 End Sub
+            StrTrazabilidad.StrT.Doc.AlbC.PantallaEditar(cod, False, "", False)
+            sis.EjecutarSql("UPDATE S_Usuarios SET Pin=NULL WHERE Usuario='ADMIN'", False)
+            Assert.True(mensajes.FirstOrDefault = "PIN incorrecto", String.Join(" / ", mensajes) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Dim firma = SL.__DB.__A_Texto(sis.DimeValorCampo("SELECT Usuario || '|' || COUNT(Huella) FROM S_PIN WHERE Documento='PedC' AND Codigo='" & cod & "'"))
+            Assert.True(firma = "ADMIN|1", firma & " / " & String.Join(" / ", mensajes) & " / " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

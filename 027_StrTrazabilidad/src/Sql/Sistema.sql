@@ -350,6 +350,15 @@ CREATE TABLE S_PerfilesUsuario (
     Orden int
 );
 
+CREATE TABLE S_PIN (
+    IdFirma int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Documento varchar(20),
+    Codigo varchar(50),
+    Usuario varchar(25),
+    Fecha datetime,
+    Huella varchar(64)
+);
+
 CREATE TABLE S_Puestos (
     Puesto varchar(3) NOT NULL,
     Nombre varchar(50),

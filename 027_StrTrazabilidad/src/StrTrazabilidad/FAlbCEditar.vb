@@ -96,7 +96,7 @@ Partial Friend Class FAlbCEditar
       _PSetting = New System.Drawing.Printing.PrinterSettings
       _FormatoDiv = _ST.Core.Empresa.FormatoMoneda
       _EsNuevo = (_CodigoPedido = "")
-      _StrGridFirmas = New DorraLor.XtraGridManager(GridFirmas, _Sesion.Db, "AlbCFirmas", "", "")
+      _StrGridFirmas = New DorraLor.XtraGridManager(GridFirmas, _ST.Core.dbComunes, "AlbCFirmas", "", "")
       _ST.Core.Sistema.Monedas.WinRellenaCombo(CoDivisa, False, "{OmitirAnulados}", "{CampoNombre}", True, False, "", True, "")
       _ST.Core.Sistema.TiposOperacion.WinRellenaCombo(CoTipoOperacion, True, False)
       _ST.Core.Empresa.Almacen.Almacenes.WinRellenaCombo(SL_Almacen, "{OmitirAnulados}", "{CampoNombre}", False, "", "", False)

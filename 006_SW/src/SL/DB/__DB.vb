@@ -490,7 +490,7 @@ Namespace SL
             End Try
         End Function
 
-        ''' <summary>INSERT of raw values. With campoId, returns that column's new value (identity); else the identity or the rows inserted. 0 on error.</summary>
+        ''' <summary>INSERT of raw values (an empty text leaves its column out, so it stays NULL, as SQL.ColocarCampoINSERT does). With campoId, returns that column's new value (identity); else the identity or the rows inserted. 0 on error.</summary>
         Public Function NuevoRegistro(tabla As String, campos() As String, valores() As Object, Optional campoId As String = "", Optional log As Object = Nothing) As Integer
             Try
                 Using cmd As DbCommand = NuevoComando("")
@@ -500,6 +500,7 @@ Namespace SL
                         If String.IsNullOrEmpty(campos(i)) Then Continue For
                         Dim v As Object = If(valores IsNot Nothing AndAlso i < valores.Length, valores(i), Nothing)
                         If campoId <> "" AndAlso String.Equals(campos(i), campoId, StringComparison.OrdinalIgnoreCase) Then idDado = v
+                        If TypeOf v Is String AndAlso CStr(v) = "" Then Continue For
                         cols.Add(campos(i))
                         vals.Add(ValorSql(cmd, v))
                     Next
