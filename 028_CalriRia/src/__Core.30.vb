@@ -21,11 +21,7 @@ Partial Public Class __Core
                     CR
                     PT
                     ER
-                    ' Names 027 uses: the same kinds of record under its names, and the kinds the list above lacks.
-                    SinDefinir = __
-                    Unidades = PZ
-                    Cajas = CJ
-                    Palets = PL
+                    ' Kinds 027 uses that the list above lacks.
                     UnidadesPallet = 9
                     Camiones = 10
                     SemiRemolque = 11
@@ -84,12 +80,7 @@ Partial Public Class __Core
                 PesajePiezas = 3
                 PesajeProducto = 4
                 ExpedicionLector = 5
-                ' Names 027 uses.
-                Sacrificio = Matanza
-                Transformacion = EntradaTransf
-                PesajeSalidaPieza = PesajePiezas
-                PesajeSalidaProducto = PesajeProducto
-                Expedicion = ExpedicionLector
+                ' Processes 027 uses that the list above lacks.
                 RecepcionDespiece = 6
                 Pesaje = 7
                 EscaneoEntrada = 8

@@ -272,7 +272,6 @@ Partial Public Class __Core
                 StrTrazabilidad = 21
                 MRP = 22
                 ' Lists 027 names.
-                Articulos = Arti
                 Cabecera = 23
                 Linea = 24
                 Lineas = 25

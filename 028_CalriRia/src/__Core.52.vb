@@ -121,23 +121,7 @@ Partial Public Class __Core
                 Variables = 16
                 Recolocada = 17
                 InternaCaja = 18
-                ' Names 027 uses: the same labels under its names, and the kinds the list above lacks.
-                Caja = Agrupacion_caja
-                Palet = Agrupacion_palet
-                Agrupacion = Agrupacion_caja
-                EtiquetaCaja = Agrupacion_caja
-                EtiquetaPalet = Agrupacion_palet
-                Individual = Pieza
-                Elemento = Pieza
-                EtiProd = Producto
-                ET_Generica = Generica
-                Normal = Generica
-                Nada = Sin_definir
-                Transformacion = Despiece
-                Preparacion = Picking
-                IngresoMercancia = Recepcion
-                ETIQ_MP = Recepcion
-                Articulos = Articulo
+                ' Labels 027 uses that the list above lacks.
                 Albaranes_Compra_Salida = 19
                 Ubicacion = 20
                 Primera = 21

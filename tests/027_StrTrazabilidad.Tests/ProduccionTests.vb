@@ -289,6 +289,57 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' INICIAR:TRANSFORMACION:PT: two boxes of 12.5 kg weighed on the scale into a location, then read
+    ' in Reagrupar PALETS and saved on one Europeo pallet, with no record-type warning: the box that
+    ' takes the pallet becomes the pallet record (PL), the other stays a box (CJ).
+    <Fact>
+    Public Sub CajasPesadasYAgrupadasEnPalet_SiguenSiendoCajas()
+        Using b As New Base027
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 12.5")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W81C'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('W81C', 'Lomo en caja', 0)")
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE COD_ARTICULO='W81C'")
+                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='W81U'")
+                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('W81U', 'Camara 81')")
+                b.Sql("DELETE FROM TB_TIPOS_PALET WHERE Codigo='W81P'")
+                b.Sql("INSERT INTO TB_TIPOS_PALET (Codigo, Nombre, TARA) VALUES ('W81P', 'Europeo', 20)")
+                b.Dialogos.Acciones("FOpPesaje") = Sub(f)
+                                                       DirectCast(Base027.Ctl(f, "TCodArticulo"), TextBox).Text = "W81C"
+                                                       Dim destino = DirectCast(Base027.Ctl(f, "CoDetalleDestino"), ComboBox)
+                                                       destino.SelectedIndex = destino.Items.Count - 1
+                                                       Base027.Llamar(f, "CambiarArticuloManual")
+                                                       DirectCast(Base027.Ctl(f, "CoEstado"), ComboBox).SelectedIndex = 0
+                                                       For i = 1 To 2
+                                                           Base027.Clic(Base027.Ctl(Base027.Ctl(f, "Visor1"), "BPeso"))
+                                                           Base027.Clic(Base027.Ctl(f, "BGrabar"))
+                                                       Next
+                                                       f.Close()
+                                                   End Sub
+                StrTrazabilidad.StrT.Operaciones.Produccion.Iniciar("", "", "", "", "", Nothing, "", "", False, "")
+                Dim ids = b.Valor("SELECT GROUP_CONCAT(ID) FROM ELEM_RECEPCION WHERE COD_ARTICULO='W81C'").Split(","c)
+                Dim log = ""
+                b.Dialogos.Acciones("FrmAgruparPalets") = Sub(f)
+                                                              Dim tid = Base027.Ctl(f, "TID")
+                                                              For Each id In ids
+                                                                  tid.Text = id
+                                                                  Base027.Llamar(f, "TID_KeyDown", tid, New KeyEventArgs(Keys.Enter))
+                                                              Next
+                                                              Base027.Ctl(f, "TTipoPalet").Text = "W81P"
+                                                              Base027.Ctl(f, "TNumeroPalets").Text = "1"
+                                                              Base027.Llamar(f, "Grabar")
+                                                              log = String.Join(" / ", DirectCast(Base027.Ctl(f, "ListLog"), DevExpress.XtraEditors.ListBoxControl).Items.Cast(Of Object))
+                                                              f.Close()
+                                                          End Sub
+                b.ST.Core.Empresa.Operaciones.WinPantallaAgruparPalets()
+                Assert.Equal("CJ|PL", b.Valor("SELECT GROUP_CONCAT(TipoRegistro, '|') FROM (SELECT TipoRegistro FROM ELEM_RECEPCION WHERE COD_ARTICULO='W81C' AND COD_PALET <> '' ORDER BY TipoRegistro)"))
+                Assert.DoesNotContain("Tipo de registro", log)
+            Finally
+                Base027.Parar(bascula)
+            End Try
+        End Using
+    End Sub
+
     ' Element 0012026100001 weighed in production: its incidence is picked among those of production
     ' (CH_PRODUCCION), saved with the element's id as it is and listed for it.
     <Fact>

@@ -188,7 +188,7 @@ Partial Friend Class Elemento
             Select Case _Origen
                 Case "Matanza"
                     'Matanza  simepre pesa en vivo
-                    vProceso = ProcesosBasicos.Sacrificio
+                    vProceso = ProcesosBasicos.Matanza
 
                 Case "Transformacion", "Reagrupacion"
                     ' Si no hay operario, se pide si asi esta configurado
@@ -201,7 +201,7 @@ Partial Friend Class Elemento
                         End If
                     End If
 
-                    vProceso = ProcesosBasicos.Transformacion
+                    vProceso = ProcesosBasicos.EntradaTransf
 
                     '   Grabamos siempre FechaProd segun la fecha origen
                     If IsDate(mvarFechaOrigen) AndAlso

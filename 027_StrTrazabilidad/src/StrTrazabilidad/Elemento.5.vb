@@ -114,7 +114,7 @@ Partial Friend Class Elemento
                 ' Elements whose origin is Recepcion print goods-in labels, and every other origin
                 ' prints packing labels.
                 If eBD.Origen = "Recepcion" Then
-                    tipo = __Core.__Utilidades.__Etiquetado.TiposEtiqueta.IngresoMercancia
+                    tipo = __Core.__Utilidades.__Etiquetado.TiposEtiqueta.Recepcion
                 Else
                     tipo = __Core.__Utilidades.__Etiquetado.TiposEtiqueta.Envasado
                 End If

@@ -263,7 +263,7 @@ Public Class FAgruparEnCajas
                                                                                                    BVerEtiqueta,
                                                                                                    CoEtiquetadora,
                                                                                                    LKJ,
-                                                                                                   CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Agrupacion)
+                                                                                                   CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Agrupacion_caja)
 
             ' Any nonzero value of the parameter turns on the merging of rows by article in
             ' RellenaLVArt.

@@ -83,7 +83,7 @@ Public Class FAlbVEti
             _Eventos.Enter_SelectAll(Me)
             _Eventos.KeyPress_CorrigeComa(Me, False)
 
-            _panelEtiquetado = New CalriRia.__Core.__Utilidades.__Etiquetado.__PanelEtiquetado(_ST.Core, CoEtiqueta, LEtiqueta, BVerEtiqueta, CoEtiquetadora, LKJ, CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.EtiProd)
+            _panelEtiquetado = New CalriRia.__Core.__Utilidades.__Etiquetado.__PanelEtiquetado(_ST.Core, CoEtiqueta, LEtiqueta, BVerEtiqueta, CoEtiquetadora, LKJ, CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Producto)
 
             Dim strEtiProd As String
             strEtiProd = _ST.Core.ParametroConfiguracion("EtiAlbVCodFormato")
@@ -163,7 +163,7 @@ Public Class FAlbVEti
                                   False)
 
             ' The label count comes from free text in TNumEti, which starts as "1".
-            l.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.EtiProd, strCoEtLog, "", _
+            l.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Producto, strCoEtLog, "", _
                             Me.TNumEti.Text.A_Integer, "", Nothing, 0, False)
 
             ' This is reached only when nothing above threw. On error, the error is shown and the

@@ -116,7 +116,7 @@ Partial Public Class FArticulosLista
             StrT.Utilidades.Filtros.RellenaCombo(CoFiltroArticulos, StrT.Utilidades.Filtros.Tablas.Articulos)
             Dim ListadoArticulos = New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados,
                                                                                 Me.CoLista,
-                                                                                CalriRia.__Core.__Herramientas.__Listados.Tipos.Articulos,
+                                                                                CalriRia.__Core.__Herramientas.__Listados.Tipos.Arti,
                                                                                 Me.InformesMenuItem,
                                                                                 AddressOf CorrigeSqlListado
                                                                                )

@@ -26,11 +26,11 @@ Partial Public Class FElementosLista
             Dim Port As String = ""
 
             If EsCaja Then
-                If Not _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(TiposEtiqueta.Caja, Impresora, Port) Then
+                If Not _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(TiposEtiqueta.Agrupacion_caja, Impresora, Port) Then
                     Return False
                 End If
             Else
-                If Not _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(TiposEtiqueta.Palet, Impresora, Port) Then
+                If Not _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(TiposEtiqueta.Agrupacion_palet, Impresora, Port) Then
                     Return False
                 End If
             End If
@@ -126,7 +126,7 @@ Partial Public Class FElementosLista
                         Case "Recepcion"
                             Tipo = TiposEtiqueta.Recepcion
                         Case Else
-                            Tipo = TiposEtiqueta.Transformacion
+                            Tipo = TiposEtiqueta.Despiece
                     End Select
                     If DelElemento Then
                         E.SacarEtiqueta(Tipo, Impresora, Port, 1, TST_Tabla.Text)

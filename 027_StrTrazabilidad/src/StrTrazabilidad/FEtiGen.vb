@@ -54,7 +54,7 @@ Public Class FEtiGen
             ' The value returned here is what BorrarElemento gets to delete this same element.
             Dim files As String = Elem.GrabarNuevo("", "ELEM_RECEPCION")
 
-            ok = Elem.SacarEtiqueta(__Core.__Utilidades.__Etiquetado.TiposEtiqueta.ET_Generica, codEtiqueta, "", 0, "", LInfoCom, 0, False)
+            ok = Elem.SacarEtiqueta(__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Generica, codEtiqueta, "", 0, "", LInfoCom, 0, False)
             ' The pause runs before the element is deleted, so it stays stored while the label
             ' prints.
             If pausa <> 0 Then Call SL.Sistema.Pausa(pausa)
@@ -104,7 +104,7 @@ Public Class FEtiGen
 
     Private Sub FEtiGen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Call StrEtiquetado1.Iniciar(_ST.Core, __Core.__Utilidades.__Etiquetado.TiposEtiqueta.ET_Generica, "", 0)
+            Call StrEtiquetado1.Iniciar(_ST.Core, __Core.__Utilidades.__Etiquetado.TiposEtiqueta.Generica, "", 0)
 
             ' Any other saved value leaves the designer default, counter mode.
             Select Case My.Settings.EtiGenTipo

@@ -363,7 +363,7 @@ siguiente_paso4:
 
             ' The panel takes over the label, printer and KJ indicator controls for preparation
             ' labels.
-            _panelEtiquetado = New CalriRia.__Core.__Utilidades.__Etiquetado.__PanelEtiquetado(_ST.Core, Me.CoEtiqueta, Me.LEtiqueta, Me.BVerEtiqueta, Me.CoEtiquetadora, Me.LKJ, CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Preparacion)
+            _panelEtiquetado = New CalriRia.__Core.__Utilidades.__Etiquetado.__PanelEtiquetado(_ST.Core, Me.CoEtiqueta, Me.LEtiqueta, Me.BVerEtiqueta, Me.CoEtiquetadora, Me.LKJ, CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Picking)
 
             SW.Form.__Eventos.ColocarEventosSeleccionarF12(Me.TFechaIni)
             SW.Form.__Eventos.ColocarEventosSeleccionarF12(Me.TFechaFin)

@@ -181,8 +181,8 @@ Public Class FIdEscanear
                         ' receive (1,3), (2,3) and (3,3).
                         Dim Tot As Integer = LV.Items.Count
                         Dim n As Integer = 0
-                        _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Caja, EtiquetaCaja, EtiquetaBulto)
-                        _ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Caja)
+                        _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Agrupacion_caja, EtiquetaCaja, EtiquetaBulto)
+                        _ST.Core.Utilidades.Etiquetado.CargarDatoEtiquetadora(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Agrupacion_caja)
                         ' In FormarPartida the list holds only linked item IDs, since batch-code
                         ' scans are never listed.
                         For Each lvi As ListViewItem In LV.Items
@@ -191,7 +191,7 @@ Public Class FIdEscanear
                             n += 1
                             Elemento.CargarDatos(Id, "")
                             Elemento.AsignarOtrosDatos(n, Tot)
-                            Elemento.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Caja, EtiquetaCaja, EtiquetaBulto, 0, "", Nothing, 0, False)
+                            Elemento.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Agrupacion_caja, EtiquetaCaja, EtiquetaBulto, 0, "", Nothing, 0, False)
 
                         Next
                     End If

@@ -124,7 +124,7 @@ Partial Public Class FKJ
             Else
                 If CoTipoExpedicion.SelectedIndex = 3 Then
                 Else
-                    If _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Articulos, CoE, NmCoE) = False Then
+                    If _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Articulo, CoE, NmCoE) = False Then
                         MsgBox("Formato de etiqueta incorrecto:" + CoE)
                         Exit Sub
                     End If

@@ -118,7 +118,7 @@ Partial Public Class FMatVClasificacion
 
             ' This field stays Nothing until Load reaches this point.
             _panelEtiquetado = New __PanelEtiquetado(_ST.Core, CoEtiqueta, LEtiqueta, BVerEtiqueta, CoEtiquetadora,
-                                                     LKJ, TiposEtiqueta.Normal)
+                                                     LKJ, TiposEtiqueta.Generica)
 
             ' This inner Try keeps a bad location value from aborting the rest of Load.
             Try

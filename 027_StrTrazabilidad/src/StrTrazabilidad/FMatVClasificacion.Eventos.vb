@@ -120,7 +120,7 @@ Namespace StrTrazabilidad
             Dim et = _ST.Core.Utilidades.Etiquetado
             formato = et.ReemplazarVariablesDataRow(formato, "MatV", dt.Rows(0))
             formato = et.ReemplazarVariablesArticulo(formato, dt.Rows(0)("CodArticulo").ToString)
-            Return et.ImprimeEtiqueta(TiposEtiqueta.Normal, et.ReemplazarVariablesGenerales(formato))
+            Return et.ImprimeEtiqueta(TiposEtiqueta.Generica, et.ReemplazarVariablesGenerales(formato))
         End Function
 
     End Class

@@ -42,8 +42,8 @@ Public Class FOpDividirElemento
 
             ' The default location comes from the UbicacionMP parameter.
             CoUbicacion.Text = _ST.Core.ParametroConfiguracion("UbicacionMP")
-            StrEtiquetado1.Iniciar(_ST.Core, __Core.__Utilidades.__Etiquetado.TiposEtiqueta.ETIQ_MP)
-            Visor1.IniciarVisor(_ST.Core, __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.SinDefinir)
+            StrEtiquetado1.Iniciar(_ST.Core, __Core.__Utilidades.__Etiquetado.TiposEtiqueta.Recepcion)
+            Visor1.IniciarVisor(_ST.Core, __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.__)
             ' Only purchase return motives are offered. When the list is hidden the motive is
             ' always 0.
             If _ST.Core.ParametroConfiguracion("OpDividirVerMotivos").A_Boolean Then

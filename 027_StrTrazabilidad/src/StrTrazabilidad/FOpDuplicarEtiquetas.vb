@@ -24,7 +24,7 @@ Public Class FOpDuplicarEtiquetas
             ' One label is selected by default.
             CoNumeroEtiquetas.SelectedIndex = 0
 
-            StrEtiquetado1.Iniciar(_ST.Core, CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Elemento, "", 0)
+            StrEtiquetado1.Iniciar(_ST.Core, CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Pieza, "", 0)
 
         Catch excepcion As Exception
             Util.MostrarError(excepcion, "")
@@ -183,7 +183,7 @@ Public Class FOpDuplicarEtiquetas
                         ' The label code is read from the label panel at the moment of printing,
                         ' so a change made with F10 applies to the next scan.
                         slCodigoEtiqueta = StrEtiquetado1.CodigoEtiqueta
-                        If objElemento.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Elemento, slCodigoEtiqueta, "", ilEtiquetado, "", Nothing, 0, False) Then
+                        If objElemento.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Pieza, slCodigoEtiqueta, "", ilEtiquetado, "", Nothing, 0, False) Then
                             ' The ID is cleared only on success; on failure it stays for a retry
                             ' and the message remains in LInfo.
                             Tid.Text = ""

@@ -484,12 +484,12 @@ Partial Friend Class FOpPesaje
                                 Visor1.PesoBrutoVisor = Visor1.PesoBrutoVisor / Repeticiones
 
                                 Select Case Visor1.Logistica.TipoRegistro
-                                    Case TiposRegistros.tiposRegistro.Unidades,
+                                    Case TiposRegistros.tiposRegistro.PZ,
                                          TiposRegistros.tiposRegistro.UnidadesPallet
                                         Visor1.Logistica.NumeroUnidadesDato = Visor1.Logistica.NumeroUnidades / Repeticiones
-                                    Case TiposRegistros.tiposRegistro.Cajas
+                                    Case TiposRegistros.tiposRegistro.CJ
                                         Visor1.Logistica.NumeroCajas = Visor1.Logistica.NumeroCajas / Repeticiones
-                                    Case TiposRegistros.tiposRegistro.Palets, TiposRegistros.tiposRegistro.Camiones,
+                                    Case TiposRegistros.tiposRegistro.PL, TiposRegistros.tiposRegistro.Camiones,
                                         TiposRegistros.tiposRegistro.SemiRemolque
                                         Visor1.Logistica.NumeroPalets = Visor1.Logistica.NumeroPalets / Repeticiones
                                 End Select

@@ -338,7 +338,7 @@ Salir:
     Private Sub BEtiCaja_Click(sender As Object, e As EventArgs) Handles BEtiCaja.Click
         Try
             Dim cod As String = ""
-            If _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.EtiquetaCaja, cod) Then
+            If _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Agrupacion_caja, cod) Then
                 TEtiCaja.Text = cod
             End If
         Catch ex As Exception
@@ -349,7 +349,7 @@ Salir:
     Private Sub BEtiPalet_Click(sender As Object, e As EventArgs) Handles BEtiPalet.Click
         Try
             Dim cod As String = ""
-            If _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.EtiquetaPalet, cod) Then
+            If _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Agrupacion_palet, cod) Then
                 TEtiPalet.Text = cod
             End If
         Catch ex As Exception

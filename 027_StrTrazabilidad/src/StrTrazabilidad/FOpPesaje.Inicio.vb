@@ -9,7 +9,7 @@ Namespace StrTrazabilidad
         ''' </summary>
         Private Sub FOpPesaje_Load(sender As Object, e As EventArgs) Handles Me.Load
             Try
-                Dim tipo = CalriRia.__Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.SinDefinir
+                Dim tipo = CalriRia.__Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.__
                 If _Operacion = TiposOperacion.Piezas Then tipo = CalriRia.__Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.PZ
                 If _Operacion = TiposOperacion.PT Then tipo = CalriRia.__Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.CJ
                 Visor1.IniciarVisor(_ST.Core, tipo)

@@ -51,7 +51,7 @@ Public Class FRecepcionDesglose
             Me._panelEtiquetado _
                 = New __Core.__Utilidades.__Etiquetado.__PanelEtiquetado(_ST.Core, Me.CoEtiqueta, Me.LEtiqueta,
                                                                          Me.BVerEtiqueta, Me.CoEtiquetadora, Me.LKJ,
-                                                                        __Core.__Utilidades.__Etiquetado.TiposEtiqueta.Individual)
+                                                                        __Core.__Utilidades.__Etiquetado.TiposEtiqueta.Pieza)
 
             Me.EncabezamientosLV()
 
@@ -229,7 +229,7 @@ Public Class FRecepcionDesglose
 
                     Elem.CargarDatos(IdResultante, "")
                     Dim Etiquetadora As String = SW.Form.Control.Combo.CodigoSeleccionado(CoEtiqueta, "")
-                    Elem.SacarEtiqueta(__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Individual, Etiquetadora, "", 0, "", Nothing, 0, False)
+                    Elem.SacarEtiqueta(__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Pieza, Etiquetadora, "", 0, "", Nothing, 0, False)
 
                     ' True is returned only after the update and the label call have run. Every
                     ' other path, including a caught exception, returns False.

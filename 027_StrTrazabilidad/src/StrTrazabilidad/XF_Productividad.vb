@@ -73,12 +73,12 @@ Public Class XF_Productividad
                 ' Index 0 is the blank item added in Load, so indexes 1 to 6 map one-to-one onto
                 ' the items added there. Reordering either list changes which process is filtered.
                 Select Case CoProceso.SelectedIndex
-                    Case 1 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.Sacrificio.ToString
+                    Case 1 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.Matanza.ToString
                     Case 2 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.Pesaje.ToString
                     Case 3 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.EscaneoEntrada.ToString
-                    Case 4 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.PesajeSalidaPieza.ToString
-                    Case 5 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.PesajeSalidaProducto.ToString
-                    Case 6 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.Expedicion.ToString
+                    Case 4 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.PesajePiezas.ToString
+                    Case 5 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.PesajeProducto.ToString
+                    Case 6 : Valor = CalriRia.__Core.__Empresa.__Produccion.ProcesosBasicos.ExpedicionLector.ToString
                 End Select
 
                 Filtro += _ST.Core.dbComunes.SQL.DimeFiltroSucesivo("Pr", "Proceso", Valor, False, False, ";")

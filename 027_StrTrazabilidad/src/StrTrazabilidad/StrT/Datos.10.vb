@@ -207,7 +207,7 @@ Partial Public Class Datos
                     Return True
                 End If
 
-                _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Nada, FormatoSeleccion, Formato)
+                _ST.Core.Utilidades.Etiquetado.SeleccionaEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Sin_definir, FormatoSeleccion, Formato)
 
                 If Formato <> "" Then
 
