@@ -1,5 +1,5 @@
 // Stand-in for DevExpress.XtraBars (BarManager, Bar, bar items, popup menus): bars show as Windows Forms tool strips
-// and menus, and a click on an item raises its ItemClick and the manager's ItemClick.
+// and menus, and a click on an item raises its ItemClick (sender: its manager) and the manager's ItemClick.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -107,8 +107,9 @@ namespace DevExpress.XtraBars
         internal virtual void OnClick(BarItemLink link)
         {
             var e = new ItemClickEventArgs(this, link);
-            ItemPress?.Invoke(this, e);
-            ItemClick?.Invoke(this, e);
+            var sender = (object)Manager ?? link?.Ribbon?.Manager ?? (object)this; // the item's manager, or its ribbon's
+            ItemPress?.Invoke(sender, e);
+            ItemClick?.Invoke(sender, e);
             Manager?.RaiseItemClick(e);
             link?.Ribbon?.RaiseItemClick(e);
         }

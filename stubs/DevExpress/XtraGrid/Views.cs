@@ -262,6 +262,7 @@ namespace DevExpress.XtraGrid.Views.Base
             var props = Source != null ? ListBindingHelper.GetListItemProperties(Source.DataSource) : null;
             if (g.IsCurrentCellInEditMode) g.EndEdit(); // an open cell editor is closed before its column goes
             g.Columns.Clear();
+            g.ReadOnly = !IsEditable(); // the view's editable setting applies with its columns'
             foreach (var c in VisibleColumnsOrdered())
             {
                 DataGridViewColumn dc;
@@ -291,7 +292,7 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             var g = Grid; if (g == null) return;
             g.ReadOnly = !IsEditable();
-            g.AllowUserToDeleteRows = false;
+            g.AllowUserToDeleteRows = IsEditable() && OptionsBehavior.AllowDeleteRows == DefaultBoolean.True;
         }
         internal void ColumnsChanged()
         {

@@ -1,4 +1,5 @@
-// Stand-in for DevExpress.XtraTab: XtraTabControl is a Windows Forms TabControl; a page with PageVisible off is taken out of the tabs and put back in its place.
+// Stand-in for DevExpress.XtraTab: XtraTabControl is a Windows Forms TabControl; a page with PageVisible off is taken out of the tabs and put back in its place;
+// the selected page stays selected, and a hidden selected page hands the selection to its neighbour.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -71,15 +72,18 @@ namespace DevExpress.XtraTab
         internal void SetPageVisible(XtraTabPage p)
         {
             if (!all.Contains(p)) return;
+            var sel = SelectedTab;
             adjusting = true;
             try
             {
-                if (!p.PageVisible) { if (base.TabPages.Contains(p)) base.TabPages.Remove(p); }
+                // A hidden selected page hands the selection to its neighbour first, so that page is shown.
+                if (!p.PageVisible) { int i = base.TabPages.IndexOf(p); if (i < 0) return; if (sel == p && TabCount > 1) SelectedIndex = i + 1 < TabCount ? i + 1 : i - 1; base.TabPages.Remove(p); }
                 else if (!base.TabPages.Contains(p))
                 {
                     int idx = 0;
                     foreach (var q in all) { if (q == p) break; if (base.TabPages.Contains(q)) idx++; }
                     base.TabPages.Insert(idx, p);
+                    if (sel != null && SelectedTab != sel) SelectedTab = sel; // the selected page stays selected
                 }
             }
             finally { adjusting = false; }
