@@ -317,4 +317,44 @@ Public Class ComprasTests
         End Using
     End Sub
 
+    ' Recepción › Exp. devolución a proveedor: two pieces received on a note of PC1, read by their
+    ' ids with a reason and confirmed, then Aceptar: the return document is made and both leave
+    ' the stock with their reason, each labelled on the workstation's label printer.
+    <Fact>
+    Public Sub DevolucionAProveedor_DosElementos_SalenDelStockConSuMotivo()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "alc-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                Datos(b)
+                b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'A', 'EMP1', '01', '9999', 0, 0, 1)")
+                b.Sql("DELETE FROM TB_MotivosDevolucion WHERE Motivo='ROTO'")
+                b.Sql("INSERT INTO TB_MotivosDevolucion (Motivo, Nombre, COMPRAS) VALUES ('ROTO', 'Envase roto', 1)")
+                Dim motivo = CInt(b.Valor("SELECT IdMotivo FROM TB_MotivosDevolucion WHERE Motivo='ROTO'"))
+                Dim cod = StrTrazabilidad.StrT.Doc.AlbC.GrabarCabecera(Today, Today, "PRC", "PC1", "", SerieAlbC:="PA")
+                StrTrazabilidad.StrT.Doc.AlbC.NuevaLinea(cod, 1, 2, 25, 0, 0, 0, "CANAL", "", 4, "", 0)
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('DEV0000000001','DEV0000000002')")
+                For Each id In {"DEV0000000001", "DEV0000000002"}
+                    b.ST.Core.Empresa.ProduccionElementos.Nuevo({"ID", "COD_ARTICULO", "Origen", "CodPedidoCompra", "LinPedidoCompra", "PROVEEDOR", "PESO_BRUTO", "TARA", "NUM_BULTOS", "TIPO_PR"}, {id, "CANAL", "Recepcion", cod, 1, "PC1", 12.5, 0, 1, 0})
+                Next
+                b.Dialogos.Respuesta = DialogResult.Yes
+                b.Dialogos.Acciones("FAlbCEditar") = Sub(e) e.Close()
+                Dim f = b.Mostrar(New StrTrazabilidad.XF_Devolucion(StrTrazabilidad.XF_Devolucion.TiposDevoluciones.AlbC))
+                DirectCast(Base027.Ctl(f, "SL_MotivoDevolucion"), DorraLor.StrSearchLookupEdit).ValorId = motivo
+                For Each id In {"DEV0000000001", "DEV0000000002"}
+                    Escribir(f, "TId", id)
+                    Base027.Llamar(f, "TId_KeyDown", f, New KeyEventArgs(Keys.Enter))
+                    Base027.Clic(Base027.Ctl(f, "BConfirmar"))
+                Next
+                Base027.Clic(Base027.Ctl(f, "BAceptar"))
+                Base027.Pausa(500)
+                Dim dev = b.Valor("SELECT COD_PEDIDO || '|' || TIPO FROM TB_ALBC_CAB WHERE COD_TERCERO='PC1' AND COD_PEDIDO<>'" & cod & "'")
+                Dim elems = b.Valor("SELECT GROUP_CONCAT(Destino || ':' || IdMotivo, ' ') FROM ELEM_RECEPCION WHERE ID IN ('DEV0000000001','DEV0000000002')")
+                Assert.True(dev.EndsWith("|D") AndAlso elems = "Devolucion:" & motivo & " Devolucion:" & motivo, dev & " / " & elems & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
 End Class
