@@ -327,11 +327,11 @@ Public Class ComprasTests
             Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
             Try
                 Datos(b)
-                b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'A', 'EMP1', '01', '9999', 0, 0, 1)")
+                b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'A', 'EMP1', '01', '9999', 0, 0, 1), ('AC', 'PD', 'EMP1', '01', '9999', 0, 0, 1)")
                 b.Sql("DELETE FROM TB_MotivosDevolucion WHERE Motivo='ROTO'")
                 b.Sql("INSERT INTO TB_MotivosDevolucion (Motivo, Nombre, COMPRAS) VALUES ('ROTO', 'Envase roto', 1)")
                 Dim motivo = CInt(b.Valor("SELECT IdMotivo FROM TB_MotivosDevolucion WHERE Motivo='ROTO'"))
-                Dim cod = StrTrazabilidad.StrT.Doc.AlbC.GrabarCabecera(Today, Today, "PRC", "PC1", "", SerieAlbC:="PA")
+                Dim cod = StrTrazabilidad.StrT.Doc.AlbC.GrabarCabecera(Today, Today, "PRC", "PC1", "", SerieAlbC:="PD")
                 StrTrazabilidad.StrT.Doc.AlbC.NuevaLinea(cod, 1, 2, 25, 0, 0, 0, "CANAL", "", 4, "", 0)
                 b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('DEV0000000001','DEV0000000002')")
                 For Each id In {"DEV0000000001", "DEV0000000002"}
