@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Deleting elements by scanning (FrmOpElementosBorrar, as INICIAR:ELEMENTOS:BORRAR opens it), a
-''' route deleted from its master (Datos básicos de VENTAS › Rutas) and a master deleted by id, and a
-''' customer offer of typed lines (FDoc, Ventas › Ofertas › Nueva) saved and totalled.
+''' route deleted from its master (Datos básicos de VENTAS › Rutas) and a master deleted by id, a
+''' customer offer of typed lines (FDoc, Ventas › Ofertas › Nueva) saved and totalled, a pallet closed
+''' as INICIAR:ETI:PALE closes it, and the preparation labels of a group of orders (FExpeSalaEti).
 ''' </summary>
 Public Class LlamadasTests
 
@@ -76,6 +77,75 @@ Public Class LlamadasTests
             Assert.True(Ctrl(f, "LTotalEur").Text = "176.00" OrElse Ctrl(f, "LTotalEur").Text = "176,00", Ctrl(f, "LTotalEur").Text & " / " & String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("W86A|G,W86B|R", b.Valor("SELECT GROUP_CONCAT(CodArticulo || '|' || CodIva, ',') FROM (SELECT * FROM DocOfeVLin WHERE Id=" & Ctrl(f, "LId").Text & " ORDER BY Linea)"))
             f.Close()
+        End Using
+    End Sub
+
+    ' INICIAR:ETI:PALE:{sscc}:{pedido}:::{formato}::0 ends the program once done, so its call is made
+    ' here with the option's values in its order: the pallet's label goes to the workstation's label
+    ' printer and, with CerrarPaletContEt, every element of the pallet takes the next ET counter.
+    <Fact>
+    Public Sub CerrarPalet_ComoLaOpcionEtiPale_ImprimeLaEtiquetaDelPalet()
+        Using b As New Base027
+            Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "palet-" & Guid.NewGuid.ToString("N"))
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W92L'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W92L', 'Lomo W92')")
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE COD_PALET='384360000000000924'")
+                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, COD_PALET, LOTE, NUM_BULTOS) VALUES ('W92E1', 'W92L', 10.5, 0.5, '384360000000000924', '7', 1), ('W92E2', 'W92L', 12, 0.5, '384360000000000924', '7', 1)")
+                b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO='W92P'")
+                b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, COD_TERCERO, NOMBRE_TERCERO) VALUES ('W92P', 'W92C', 'Cliente W92')")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='W92PAL'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PALETS) VALUES ('W92PAL', 'Palet', '^XA^FD{SSCC} {CLIENTE} {GRUP_COD01} {GRUP_UDS01} {GRUP_NETO01}^FS^XZ', 1)")
+                b.Sql("DELETE FROM TB_CONTADORES WHERE TIPO='ET'")
+                b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) VALUES ('ET', 'EMP1', '01', '" & Today.Year & "', 'ET', 41)")
+                b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('CerrarPaletContEt', '1', '*', '*', '*')")
+                b.ST.Core.IniciarParametros = True
+                Assert.True(b.ST.Core.Empresa.ProduccionAgrupaciones.CerrarPalet("384360000000000924", False, "W92P", "", "", False, "W92PAL", "", True), String.Join(" / ", b.Dialogos.Vistos))
+                Base027.Pausa(500)
+                Assert.Equal({"^XA^FD384360000000000924 Cliente W92 W92L 2 21.50^FS^XZ"}, IO.Directory.GetFiles(carpeta).Select(Function(a) IO.File.ReadAllText(a).Replace(",", ".")).ToArray())
+                Assert.Equal("42,42", b.Valor("SELECT GROUP_CONCAT(CONT_ET) FROM ELEM_RECEPCION WHERE COD_PALET='384360000000000924'"))
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='CerrarPaletContEt'")
+                b.ST.Core.IniciarParametros = True
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
+    ' Ventas › Pedidos › Generar etiquetas, tab Grupo de pedidos, with the Cliente box at its "*": the
+    ' preparation label of each line of the day's orders of two customers goes to the label printer,
+    ' and the lines are marked labelled.
+    <Fact>
+    Public Sub EtiquetasDePreparacion_ClienteTodos_ImprimeLasDeCadaPedidoDelGrupo()
+        Using b As New Base027
+            Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "prep-" & Guid.NewGuid.ToString("N"))
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W92L'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W92L', 'Lomo W92')")
+                b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO IN ('W92A','W92B')")
+                b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, COD_TERCERO, NOMBRE_TERCERO, FECHA_ENTREGA) VALUES ('W92A', 'W92C', 'Cliente W92', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & "), ('W92B', 'W92D', 'Bar W92', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & ")")
+                b.Sql("DELETE FROM TB_ELEM_PEDIDO WHERE COD_PEDIDO IN ('W92A','W92B')")
+                b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, Peso, UDS) VALUES ('W92A', 1, 'W92L', 5, 1), ('W92B', 1, 'W92L', 3, 1)")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='W92PRE'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PICKING) VALUES ('W92PRE', 'Preparación', '^XA^FD{CLIENTE} {CodArticulo} {NETO}^FS^XZ', 1)")
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                Base027.Clic(Base027.Ctl(m, "GenerarEtiquetasArticulosAPrepararMenuItem"))
+                Dim f = Base027.Abierto("FExpeSalaEti")
+                DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedIndex = 1
+                Assert.Equal("*", Ctrl(f, "TCliente").Text)
+                Escribir(f, "TPedidoDesde", "W92A")
+                Escribir(f, "TPedidoHasta", "W92B")
+                SW.Form.Control.Combo.Situar(Base027.Ctl(f, "CoEtiqueta"), "W92PRE")
+                Base027.Clic(Base027.Ctl(f, "TSB_SacarEtiquetas"))
+                Base027.Pausa(500)
+                Assert.Equal({"^XA^FDCliente W92 W92L 5.00^FS^XZ", "^XA^FDBar W92 W92L 3.00^FS^XZ"}, IO.Directory.GetFiles(carpeta).OrderBy(Function(a) a).Select(Function(a) IO.File.ReadAllText(a).Replace(",", ".")).ToArray())
+                Assert.Equal("W92A|1,W92B|1", b.Valor("SELECT GROUP_CONCAT(COD_PEDIDO || '|' || N_ETI_PREP) FROM (SELECT * FROM TB_ELEM_PEDIDO WHERE COD_PEDIDO IN ('W92A','W92B') ORDER BY COD_PEDIDO)"))
+                f.Close()
+            Finally
+                Base027.Parar(etiquetadora)
+            End Try
         End Using
     End Sub
 

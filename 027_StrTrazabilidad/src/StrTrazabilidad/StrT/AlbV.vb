@@ -28,9 +28,9 @@ Partial Public Class Doc
                     End If
 
                     Dim auxMaxPesoCaja As Double = _ST.Core.Empresa.Articulos.DimePesoMaximoCajaExpedicion(CodArticulo)
-                    ' With no label format, resource "4050" or NoDividir, the limit is so high
-                    ' that the whole weight goes on a single label.
-                    If FormatoEtiqueta = "" Or ResourceForzado = "4050" Or NoDividir Then auxMaxPesoCaja = 99999999
+                    ' With no label format, resource "4050", NoDividir or no maximum set (0), the
+                    ' limit is so high that the whole weight goes on a single label.
+                    If FormatoEtiqueta = "" Or ResourceForzado = "4050" Or NoDividir Or auxMaxPesoCaja <= 0 Then auxMaxPesoCaja = 99999999
                     Dim KJKod As String = ""
 
                     Dim ResKJ As String = ""
