@@ -53,6 +53,12 @@ Public Class BotonesVacuno4Tests
             Dim usuario = b.ST.Identificacion.Usuario
             Try
                 Dim id = Lote(b, "W44A")
+                ' Each animal's carcass stands in the store as its element.
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID LIKE 'W44E%'")
+                For l = 1 To 2
+                    b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO) VALUES ('W44E00000000" & l & "', 'W44A', 280)")
+                    b.Sql("UPDATE MV_PartidasLin SET IdElem='W44E00000000" & l & "' WHERE Id=" & id & " AND Linea=" & l)
+                Next
                 Dim orden = Function(l As Integer) b.Valor("SELECT OrdenMatanza FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=" & l)
                 Dim campo = Function(c As String) b.Valor("SELECT " & c & " FROM MV_PartidasLin WHERE Id=" & id & " AND Linea=1")
                 Dim recibido = Etiquetadora(b, impresora)
@@ -101,6 +107,7 @@ Public Class BotonesVacuno4Tests
                 StrTrazabilidad.StrT.Doc.MatV.Clasificacion.PantallaClasificacion(Nothing)
                 Dim c1 = "ES44" & id & "1", c2 = "ES44" & id & "2"
                 Assert.True({"W44", "W44:5", "0", "W44C2", "280", c2 & "|R3", c1, c2, "-|-"}.SequenceEqual(vista), String.Join(" / ", vista) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM ELEM_RECEPCION WHERE ID LIKE 'W44E%'"))
                 Assert.True(recibido.Wait(10000), String.Join(vbLf, b.Dialogos.Vistos))
                 Assert.Contains("^FDGenerica 44^FS", recibido.Result)
             Finally
