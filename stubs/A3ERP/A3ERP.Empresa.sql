@@ -20,7 +20,7 @@ CREATE TABLE PROVEED (
     DIRPRO varchar(100) NULL, POBPRO varchar(50) NULL, TELPRO varchar(20) NULL, FAXPRO varchar(20) NULL,
     EMAIL varchar(100) NULL, WEB varchar(100) NULL, TIPIVA varchar(10) NULL, FORPAG varchar(10) NULL,
     DOCPAG varchar(10) NULL, CODBAN varchar(10) NULL, TARIFA varchar(10) NULL, PARAM1 varchar(50) NULL,
-    RAZON varchar(100) NULL, DTOPRO varchar(10) NULL, PROVIPRO varchar(50) NULL
+    RAZON varchar(100) NULL, DTOPRO varchar(10) NULL, PROVIPRO varchar(50) NULL, IDORG int NULL
 )
 GO
 CREATE TABLE CLIENTES (
@@ -95,6 +95,18 @@ CREATE TABLE CARTERA (IDCARTERA int NOT NULL PRIMARY KEY, PROCEDE varchar(2) NOT
     COBPAG char(1) NOT NULL, CODTERCERO varchar(10) NULL, FECHA datetime NULL, IMPORTE decimal(18,2) NULL,
     DOCPAG varchar(10) NULL, CODBAN varchar(10) NULL, RECIBIR char(1) NOT NULL DEFAULT 'F', RECIBIDO char(1) NOT NULL DEFAULT 'F',
     PAGADO char(1) NOT NULL DEFAULT 'F', FECHAPAGO datetime NULL, CENTROCOSTE varchar(10) NULL, PADREREME int NULL, PADREAGRU int NULL)
+GO
+-- The suppliers' payment remittances, their effects (the portfolio's effects to pay, in a
+-- remittance by PADREREME) and the contacts of a supplier's organisation (IDORG) with their post.
+CREATE TABLE RemesasP (IdRemesa int NOT NULL PRIMARY KEY, NUMDOC int NULL, FECHA datetime NULL, CODBAN varchar(10) NULL, CODMON varchar(10) NULL)
+GO
+CREATE VIEW EfectosProveedores AS SELECT IDCARTERA, CODTERCERO AS CODPRO, FECHA, IMPORTE AS IMPORTECOB, DOCPAG, CODBAN, PAGADO, PADREREME
+    FROM CARTERA WHERE COBPAG = 'P'
+GO
+CREATE TABLE __CARGOS (ID int NOT NULL PRIMARY KEY, CODIGO varchar(10) NULL, DESCRIPCION varchar(50) NULL)
+GO
+CREATE TABLE CONTACTOS (IDCONTACTO int NOT NULL PRIMARY KEY, CODIGO int NULL, NOMBRE varchar(100) NULL, EMAIL varchar(100) NULL,
+    TELEFONO1 varchar(20) NULL, IDCARGO int NULL)
 GO
 -- The VAT types of a Spanish company; the old rates point at the ones that replaced them.
 INSERT INTO TIPIVA (TIPIVA, DESCRIPCION, PORIVA) VALUES ('ORD21', 'General 21%', 21);

@@ -58,6 +58,44 @@ Public Class FormulasTests
         End Using
     End Sub
 
+    ' Preparing by FIFO: for each ingredient the oldest stock is listed, weighed and moved into the
+    ' preparation (its work order and destination are the preparation's code).
+    <Fact>
+    Public Sub LosIngredientesSePasanALaPreparacionPorFifo()
+        Using b As New Base
+            b.Sql("DELETE FROM MRP_Formulas")
+            b.Sql("DELETE FROM MRP_FormulasLin")
+            b.Sql("DELETE FROM ELEM_RECEPCION")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('MP1','MP2','PT2')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('MP1', 'Magro'), ('MP2', 'Sal'), ('PT2', 'Picadillo')")
+            b.Sql("INSERT INTO MRP_Formulas (TipoFormula, Formula, Version, Nombre, Cantidad, Ud, Estado) VALUES ('ESP', 'PICA', '1', 'Picadillo', 50, 'kg', 'Vigente')")
+            b.Sql("INSERT INTO MRP_FormulasLin (TipoFormula, Formula, Version, Linea, TipoLinea, CodArticulo, Orden, Cantidad_IN, Cantidad_OUT) VALUES " &
+                  "('ESP', 'PICA', '1', 1, 'IN', 'MP1', 1, 10, NULL), ('ESP', 'PICA', '1', 2, 'IN', 'MP2', 2, 4, NULL), ('ESP', 'PICA', '1', 3, 'OUT', 'PT2', 3, NULL, 50)")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, Destino, FechaRec) VALUES " &
+                  "('1000000000011', 'MP1', 20, 0, 1, 'Almacen', '2026-01-02'), ('1000000000028', 'MP2', 8, 0, 1, 'Almacen', '2026-01-02')")
+            Dim f = b.Mostrar(b.Core.Empresa.Formulas.WinPantallaMaestro())
+            Base.Llamar(f, "GridView1_SelectionChanged", Nothing, Nothing)
+            Dim codigo = ""
+            b.Dialogos.Acciones("XF_FormulasPreparar") = Sub(p)
+                                                             CType(Base.Ctl(p, "TCantidadPreparar"), Control).Text = "100"
+                                                             Base.Llamar(p, "BComenzar_Click", Nothing, EventArgs.Empty)
+                                                             codigo = CType(Base.Ctl(p, "LCodigoPreparado"), Control).Text
+                                                             CType(Base.Ctl(p, "XtraTabMP"), DevExpress.XtraTab.XtraTabControl).SelectedTabPageIndex = 1
+                                                             For i = 0 To 1
+                                                                 CType(CType(Base.Ctl(p, "GridMP"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = i
+                                                                 Base.Llamar(p, "RellenarFIFO")
+                                                                 CType(Base.Ctl(p, "TTaraMP"), Control).Text = "0"
+                                                                 CType(Base.Ctl(p, "TBrutoMP"), Control).Text = {"20", "8"}(i)
+                                                                 Base.Llamar(p, "BRegistrarMP_Click", Nothing, EventArgs.Empty)
+                                                             Next
+                                                             p.Close()
+                                                         End Sub
+            Base.Llamar(f, "BBI_Preparar_ItemClick", Nothing, Nothing)
+            Assert.NotEqual("", codigo)
+            Assert.Equal("MP1 20 " & codigo & ",MP2 8 " & codigo, b.Valor("SELECT GROUP_CONCAT(COD_ARTICULO || ' ' || CAST(PESO_BRUTO-TARA AS INTEGER) || ' ' || PARTE, ',') FROM (SELECT * FROM ELEM_RECEPCION WHERE ParteDestino=PARTE ORDER BY ID)"))
+        End Using
+    End Sub
+
     ' The rows a grid of the form shows.
     Private Shared Function Filas(f As Form, grid As String) As DataRow()
         Dim d = CType(Base.Ctl(f, grid), DevExpress.XtraGrid.GridControl).DataSource

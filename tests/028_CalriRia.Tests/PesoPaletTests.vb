@@ -34,4 +34,25 @@ Public Class PesoPaletTests
         End Using
     End Sub
 
+    ' A single-lot pallet record with no box tare of its own: the boxes' tare comes from the box type
+    ' (24 boxes of 0.5 kg) and, with the pallet's, is what the screen shows and what is stored.
+    <Fact>
+    Public Sub LaTaraDeLasCajasSaleDelTipoDeCajaYSeGrabaConLaDelPalet()
+        Using b As New Base
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='A2'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PALET) VALUES ('A2', 'Panceta', 'EUR')")
+            b.Sql("DELETE FROM TB_TIPOS_PALET")
+            b.Sql("INSERT INTO TB_TIPOS_PALET (Codigo, Nombre, TARA) VALUES ('EUR', 'Europalet', 25)")
+            b.Sql("DELETE FROM TB_TIPOS_CAJA")
+            b.Sql("INSERT INTO TB_TIPOS_CAJA (Codigo, Nombre, TARA, TaraTapa, Flejes) VALUES ('C5', 'Caja', 0.5, 0, 0)")
+            b.Sql("DELETE FROM ELEM_RECEPCION")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, COD_PALET, NumCajas, TaraCajas, TipoCaja, NumPalets, TaraPalets, TipoPalet, TipoRegistro) VALUES (2, 'A2', 275.4, 12, 24, '384000000000000024', 0, 0, 'C5', 0, 0, 'EUR', 'PL')")
+            Dim f = b.Mostrar(New XF_PesoBrutoPalet(b.Core, "384000000000000024", XF_PesoBrutoPalet.Acciones.AsignarPesoBruto))
+            Dim neto = CDec(CType(Base.Ctl(f, "LPesoNetoCalc"), Control).Text)
+            Base.Clic(Base.Ctl(f, "BAceptar"))
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+            Assert.Equal({37D, neto}, {CDec(b.Valor("SELECT TARA FROM ELEM_RECEPCION")), CDec(b.Valor("SELECT PESO_BRUTO-TARA FROM ELEM_RECEPCION"))})
+        End Using
+    End Sub
+
 End Class

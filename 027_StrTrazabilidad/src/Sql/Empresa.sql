@@ -698,6 +698,8 @@ CREATE TABLE ELEM_RECEPCION (
     Ud varchar(50),
     FECHAREC datetime,
     ParteDestino varchar(50),
+    -- The work order the element went into (Elementos.EntradaEnTransformacion).
+    PARTE varchar(50),
     COD_PEDIDO varchar(20),
     CONT_ET int,
     DestinoDetalle varchar(50),
@@ -4992,6 +4994,10 @@ CREATE TABLE TB_PRODUCTO_T (
     NRS_SALA varchar(50),
     PAIS_MATANZA varchar(50),
     COD_TICKET varchar(20),
+    -- Pallets, boxes and units of the element (the stock list's finished goods).
+    NumPalets int,
+    NumCajas int,
+    NumUnidades int,
     Clasificacion varchar(50),
     Provisional bit,
     LIN_PEDIDO int,
@@ -5620,6 +5626,9 @@ CREATE TABLE TB_TIPOS_CAJA (
     CODIGOEDI varchar(20),
     TARA decimal(18,4),
     NumCajasTorre int,
+    -- The lid's tare and the straps of a box of the type (ProduccionTiposCaja.TaraCaja).
+    TaraTapa decimal(18,4),
+    Flejes int,
     PRIMARY KEY (Codigo)
 );
 
@@ -5647,6 +5656,8 @@ CREATE TABLE TB_TIPOS_PALET (
     Observaciones text,
     TARA decimal(18,4),
     TaraEditable decimal(18,4),
+    -- 1 for the types that are pallets (the regrouping's pallet picker lists those).
+    Palet bit,
     PRIMARY KEY (Codigo)
 );
 

@@ -110,7 +110,7 @@ Namespace StrTrazabilidad
             If email = "" Then lista.NuevaLinea(codPro & " " & nomPro & ": sin correo electrónico") : Return False
             Dim db As SW.__DB = Nothing
             If Not ConectarBBDD(db) Then lista.NuevaLinea("Error conectando con a3") : Return False
-            Dim dt = ConsultaDT(db, "SELECT E.FECHA,E.IMPORTE,E.DOCPAG,E.NUMDOC FROM CARTERA E WHERE E.COBPAG='P' AND E.CODTERCERO=@p0 AND E.NUMDOC=@p1 ORDER BY E.FECHA", codPro, num)
+            Dim dt = ConsultaDT(db, "SELECT E.FECHA,E.IMPORTECOB,E.DOCPAG FROM EfectosProveedores E JOIN RemesasP R ON R.IdRemesa=E.PADREREME WHERE E.CODPRO=@p0 AND R.NUMDOC=@p1 ORDER BY E.FECHA", codPro, num)
             Dim cuerpo As New Text.StringBuilder
             cuerpo.AppendLine("Estimado/a " & If(nomContacto <> "", nomContacto, nomPro) & ":").AppendLine()
             cuerpo.AppendLine("Le comunicamos el pago de los siguientes efectos de la remesa " & num & ":").AppendLine()
