@@ -946,7 +946,21 @@ CREATE TABLE LiqLin (
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
-    Observacion text
+    Observacion text,
+    -- The lines of settlement CodigoLiq in Orden (FGenerarLiquidaciones): the query of the
+    -- articles with their units and kg, the article's remapping, the tariff quantities, the
+    -- description, concept and price templates, the price type and the marking of what was settled.
+    CodigoLiq varchar(20),
+    Orden int,
+    Descripcion varchar(100),
+    SqlArticuloUdKg text,
+    SqlArticulo text,
+    SqlUdTarifa text,
+    SqlKgTarifa text,
+    Concepto varchar(255),
+    Precio varchar(255),
+    TipoPrecio int,
+    SqlMarcaLiquidados text
 );
 
 CREATE TABLE LiqTipos (
@@ -1541,7 +1555,11 @@ CREATE TABLE MV_TarifasPrecios (
     Observacion text,
     ValidoHasta datetime,
     ValidoDesde datetime,
-    PrecioEur decimal(18,4)
+    PrecioEur decimal(18,4),
+    -- The tariff of the price and the formula (parameters #[...]) and format it is recalculated from.
+    IdTarifa int,
+    Formula varchar(255),
+    Formato varchar(20)
 );
 
 CREATE TABLE MV_TarifasTipos (
@@ -4916,7 +4934,12 @@ CREATE TABLE TB_PRECIOS_PRIMERA (
     Importe_base decimal(18,4),
     KG_Canales decimal(18,4),
     COD_ARTIC_REFERENCIA varchar(20),
-    Precio_testigo decimal(18,4)
+    Precio_testigo decimal(18,4),
+    -- The figures the price was worked out from (ClMatanzaPorcino.CalcularPrecioPrimera).
+    KG_ARTIC_REFERENCIA decimal(18,4),
+    SUMATORIO_KG_X_DIF decimal(18,4),
+    PORTES decimal(18,4),
+    OTROS_GASTOS decimal(18,4)
 );
 
 CREATE TABLE TB_PRECIOS_TESTIGO (
@@ -6256,6 +6279,19 @@ SELECT COD_DEPO,
        CASE WHEN COALESCE(CodPropietario,'')='' THEN COD_TERCERO ELSE CodPropietario END AS COD_TERCERO,
        CASE WHEN COALESCE(CodPropietario,'')='' THEN COD_CENTRO ELSE CentroPropietario END AS COD_CENTRO
 FROM TB_DEPO_CAB;
+
+-- The hides of the cattle lots (FMatVCueros): one hide an animal, those condemned apart (Dec_Piel);
+-- per lot, and per lot with its supplier.
+CREATE VIEW V_Cueros AS
+SELECT P.Id, P.Serie, P.Numero, P.Fecha, COUNT(L.Linea) AS Cueros,
+       SUM(CASE WHEN L.Dec_Piel = 1 THEN 1 ELSE 0 END) AS Decomisados, P.FraCCueros, P.FraVCueros
+FROM MV_Partidas P JOIN MV_PartidasLin L ON L.Id = P.Id
+WHERE P.FechaAnulacion IS NULL
+GROUP BY P.Id, P.Serie, P.Numero, P.Fecha, P.FraCCueros, P.FraVCueros;
+
+CREATE VIEW V_CuerosTercero AS
+SELECT V.*, P.TipoTercero, P.CodTercero, T.NOMBRE AS Tercero
+FROM V_Cueros V JOIN MV_Partidas P ON P.Id = V.Id LEFT JOIN TB_TERCEROS T ON T.COD_TERCERO = P.CodTercero;
 
 -- The deposit's settings of each company and branch (027: series and formats of deposit notes,
 -- read at start by Doc.Depo.DimeElementoConfiguracion; columns of its structure check).

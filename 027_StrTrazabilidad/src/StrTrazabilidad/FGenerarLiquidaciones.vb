@@ -439,6 +439,7 @@ Public Class FGenerarLiquidaciones
 
     Private Sub BBI_SeleccionarTodo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_SeleccionarTodo.ItemClick
         Try
+            _GridTerceros.GridV.SelectAll()
         Catch ex As Exception
 
         End Try
