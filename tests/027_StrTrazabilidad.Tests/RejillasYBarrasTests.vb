@@ -104,4 +104,37 @@ Public Class RejillasYBarrasTests
         End Using
     End Sub
 
+    ' Datos básicos COMUNES › Zonas: clicks on the new-row line add one row only when something is typed
+    ' in it; with two zones added, one edited and one deleted, Aceptar saves just that.
+    <Fact>
+    Public Sub Zonas_SeAnadenDosSeEditaUnaYSeBorraOtra()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_ZONAS WHERE COD_ZONA LIKE 'W85%'")
+            b.Sql("INSERT INTO TB_ZONAS (COD_ZONA, NOMBRE) VALUES ('W85A', 'Zona A'), ('W85B', 'Zona B')")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            b.Dialogos.Acciones("FGridLista") =
+                Sub(w)
+                    Dim g = Tabla(Base027.Ctl(w, "GridControl1"))
+                    Dim Fila = Function(c As String) g.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(r.Cells(0).Value) = c).Index
+                    Dim Escribir = Sub(f As Integer, col As Integer, texto As String)
+                                       g.CurrentCell = g.Rows(f).Cells(col)
+                                       g.BeginEdit(True) : g.EditingControl.Text = texto : g.NotifyCurrentCellDirty(True) : g.EndEdit()
+                                   End Sub
+                    For Each z In {"W85C", "W85D"}
+                        Dim n = g.NewRowIndex
+                        g.CurrentCell = g.Rows(n).Cells(0) : g.CurrentCell = g.Rows(g.NewRowIndex).Cells(0)
+                        Escribir(n, 0, z) : Escribir(n, 1, "Nueva " & z)
+                    Next
+                    g.CurrentCell = g.Rows(g.NewRowIndex).Cells(0)
+                    Escribir(Fila("W85A"), 1, "Zona A2")
+                    g.CurrentCell = g.Rows(Fila("W85B")).Cells(0)
+                    g.Rows(Fila("W85B")).Selected = True
+                    GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {New KeyEventArgs(Keys.Delete)})
+                    DirectCast(Base027.Ctl(w, "TSB_Aceptar"), DevExpress.XtraBars.BarItem).PerformClick()
+                End Sub
+            Base027.Clic(Base027.Ctl(m, "LocalizacionZonasMenuItem"))
+            Assert.Equal("W85A:Zona A2 W85C:Nueva W85C W85D:Nueva W85D", b.Valor("SELECT GROUP_CONCAT(COD_ZONA + ':' + NOMBRE, ' ') FROM (SELECT * FROM TB_ZONAS WHERE COD_ZONA LIKE 'W85%' ORDER BY COD_ZONA)"))
+        End Using
+    End Sub
+
 End Class

@@ -2,6 +2,8 @@
 using System;
 using System.Collections;
 using System.ComponentModel;
+using System.Data;
+using System.Linq;
 using System.Drawing;
 using System.IO;
 using System.Text;
@@ -16,9 +18,43 @@ namespace DevExpress.XtraGrid
         object dataSource; string dataMember = ""; BaseView mainView; int init;
         internal readonly DataGridView Grid;
 
+        /// <summary>The new-row line over a DataView: entering it adds one row to the table, and leaving that row with
+        /// nothing typed takes it away again; the focus stays where it was put.</summary>
+        internal sealed class NewRowGrid : DataGridView
+        {
+            DataRow pending;
+            bool Untouched(DataRow r) => r.RowState != DataRowState.Detached && r.Table.Columns.Cast<DataColumn>().All(c => Equals(r[c], c.DefaultValue) || "".Equals(r[c]));
+            protected override void OnDataSourceChanged(EventArgs e) { pending = null; base.OnDataSourceChanged(e); }
+            DataView View => (DataSource is BindingSource bs ? bs.List : DataSource) as DataView;
+            // The grid's own adding (an empty item of the source each time the line is entered) stays off over a DataView.
+            protected override void OnUserAddedRow(DataGridViewRowEventArgs e) { if (View == null) base.OnUserAddedRow(e); }
+            protected override bool SetCurrentCellAddressCore(int col, int row, bool anchor, bool validate, bool mouse)
+            {
+                var left = pending != null && CurrentCell != null && row != CurrentCell.RowIndex ? pending : null;
+                if (left != null)
+                {
+                    if (IsCurrentCellInEditMode && !EndEdit()) return false;
+                    pending = null;
+                    if (!Untouched(left)) left = null;
+                    else if (row == NewRowIndex) { pending = left; return true; }
+                }
+                if (row >= 0 && row == NewRowIndex && pending == null && View is DataView v && v.Count == row)
+                { pending = v.Table.NewRow(); v.Table.Rows.Add(pending); row = NewRowIndex - 1; }
+                bool ok = base.SetCurrentCellAddressCore(col, row, anchor, validate, mouse);
+                left?.Table.Rows.Remove(left);
+                return ok;
+            }
+            /// <summary>Takes away the row of the new-row line when nothing was typed in it.</summary>
+            internal void DropUntouchedNewRow()
+            {
+                var p = pending; if (p == null || !Untouched(p)) return;
+                pending = null; p.Table.Rows.Remove(p);
+            }
+        }
+
         public GridControl()
         {
-            Grid = new DataGridView
+            Grid = new NewRowGrid
             {
                 Dock = DockStyle.Fill, AutoGenerateColumns = false, AllowUserToAddRows = false, AllowUserToDeleteRows = false,
                 RowHeadersWidth = 24, SelectionMode = DataGridViewSelectionMode.FullRowSelect, BackgroundColor = SystemColors.Window,

@@ -490,7 +490,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public BaseViewEditor ActiveEditor => Grid?.EditingControl == null ? null : new BaseViewEditor(Grid.EditingControl);
         public override bool IsEditing => Grid?.IsCurrentCellInEditMode == true;
         public override void CloseEditor() { var g = Grid; if (g != null && g.IsCurrentCellInEditMode) g.EndEdit(); }
-        public override bool UpdateCurrentRow() { CloseEditor(); var g = Grid; if (g != null && g.IsCurrentRowDirty) g.EndEdit(); Source?.EndEdit(); return true; }
+        public override bool UpdateCurrentRow() { CloseEditor(); var g = Grid; if (g != null && g.IsCurrentRowDirty) g.EndEdit(); Source?.EndEdit(); (g as GridControl.NewRowGrid)?.DropUntouchedNewRow(); return true; }
         public void AddNewRow()
         {
             if (Source == null) return;
