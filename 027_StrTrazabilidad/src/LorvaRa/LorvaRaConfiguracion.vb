@@ -1477,7 +1477,7 @@ Public Class StrTrazabilidadConfiguracion
                         Dim errores As String() = New String() {""}
                         If Estructura.ComprobarEstructura(DB, errores) Then
                             Try
-                                DB.EjecutarSql("DROP VIEW TB_PERFILES")
+                                DB.EjecutarSql("DROP VIEW TB_PERFILES", False)
                             Catch ex As Exception
 
                             End Try
@@ -1520,7 +1520,7 @@ Public Class StrTrazabilidadConfiguracion
                         Sql = "DROP VIEW ElemProc"
 
                         Try
-                            DB.EjecutarSql(Sql)
+                            DB.EjecutarSql(Sql, False)
                         Catch ex As Exception
 
                         End Try

@@ -141,7 +141,7 @@ CREATE TABLE ARTICULOS (
     TIPO_MP varchar(20),
     COD_CORTO varchar(20),
     LINEA_PR int,
-    CCoste_C1 decimal(18,4),
+    CCoste_C1 varchar(100),
     TIPO_CAJA varchar(20),
     UTIL_LIMPIEZA varchar(50),
     ORDEN_LINEA int,
@@ -436,6 +436,20 @@ CREATE TABLE DocLineasCalc (
     FechaAnulacion datetime,
     Observacion text,
     PRIMARY KEY (CodLineaCalc)
+);
+
+-- Banks (028 __Sistema.__Bancos, read on the company's connection).
+CREATE TABLE D_Bancos (
+    Codigo varchar(4) NOT NULL PRIMARY KEY,
+    Nombre varchar(50),
+    Swift varchar(11),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text
 );
 
 CREATE TABLE D_NEXUS_CAMPOS_EXP (
@@ -762,6 +776,15 @@ CREATE TABLE ELEM_RECEPCION (
     LineaProduccion varchar(50),
     PRIMARY KEY (ID)
 );
+
+-- The element lists by stage (FElementosLista's table choice), as the program's structure check defines them.
+CREATE VIEW ElemRec AS SELECT * FROM ELEM_RECEPCION WHERE Origen='Recepcion';
+CREATE VIEW ElemMp AS SELECT * FROM ELEM_RECEPCION WHERE Destino='Transformacion';
+CREATE VIEW ElemPt AS SELECT * FROM ELEM_RECEPCION WHERE Origen='Transformacion';
+CREATE VIEW ElemExpe AS SELECT * FROM ELEM_RECEPCION WHERE Destino='Expedicion';
+CREATE VIEW ElemAlm AS SELECT * FROM ELEM_RECEPCION WHERE Destino='Almacen';
+CREATE VIEW ElemAlmMp AS SELECT * FROM ELEM_RECEPCION WHERE Origen='Recepcion' AND Destino='Almacen';
+CREATE VIEW ElemAlmPt AS SELECT * FROM ELEM_RECEPCION WHERE Origen='Transformacion' AND Destino='Almacen';
 
 CREATE TABLE ELEM_PIEZAS (
     ID varchar(20) NOT NULL,
@@ -2741,7 +2764,7 @@ CREATE TABLE TB_ARCHIVOS_EXP (
     CAMPOS1 text,
     tablas text,
     RELACION text,
-    Orden int,
+    Orden varchar(255),
     CAMPOS_INDICE text,
     LONGITUDES varchar(50),
     ALINEACIONES varchar(50),
@@ -2766,6 +2789,22 @@ CREATE TABLE TB_ART_CLASES (
     FechaAnulacion datetime,
     Observacion text,
     PRIMARY KEY (Clase)
+);
+
+-- An article's variants, each valid between VigenteDesde and VigenteHasta (labelling asks for one).
+CREATE TABLE TB_ART_VARIANTES (
+    Id int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    CodArticulo varchar(20),
+    Nombre varchar(100),
+    VigenteDesde datetime,
+    VigenteHasta datetime,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observacion text
 );
 
 CREATE TABLE TB_ART_CODESTAD (
@@ -3211,13 +3250,13 @@ CREATE TABLE TB_CALIDAD_ALBC (
 );
 
 CREATE TABLE TB_CALIDAD_CONC (
-    VAL_DEFECTO varchar(50),
     CONCEPTO varchar(100),
     DESCRIPCION varchar(100),
     TIPO_DATOS varchar(20),
     VAL_VALIDO varchar(50),
     VAL_NO_VALIDO varchar(50),
-    SOLO_INDICADOS bit
+    SOLO_INDICADOS bit,
+    VAL_DEFECTO varchar(50)
 );
 
 CREATE TABLE TB_CALIDAD_LIN (
@@ -3439,6 +3478,7 @@ CREATE TABLE TB_COMPRAS_DEP (
 );
 
 CREATE TABLE TB_COMPRAS_OBS_LISTA (
+    CODIGO varchar(20),
     DESCRIPCION varchar(100)
 );
 
@@ -3765,7 +3805,13 @@ CREATE TABLE TB_DESCRIP_ARTICULOS (
     OBSERVACION text,
     UDS_CAJA int,
     MCC varchar(50),
-    DCP varchar(50)
+    DCP varchar(50),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime
 );
 
 CREATE TABLE TB_DESCRIP_ARTICULOS2 (
@@ -3780,7 +3826,13 @@ CREATE TABLE TB_DESCRIP_ARTICULOS2 (
     TARA_BQTA decimal(18,4),
     TipoCaja varchar(20),
     NOMBRE varchar(100),
-    OBSERVACION text
+    OBSERVACION text,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime
 );
 
 CREATE TABLE TB_DESPIECES (
@@ -3872,7 +3924,6 @@ CREATE TABLE TB_ELEM_PEDIDO (
     PRECIO_REF decimal(18,4),
     PRECIO_PTS decimal(18,4),
     FECHA_ORDEN datetime,
-    FECHA_ENTREGA datetime,
     COD_TERCERO varchar(20),
     COD_CENTRO varchar(20),
     NOMBRE_TERCERO varchar(100),
@@ -4627,6 +4678,7 @@ CREATE TABLE TB_PARTES (
     COD_GANADERO varchar(20),
     COD_PEDIDO varchar(22),
     COD_PEDIDO_COMPRA varchar(22),
+    CH_AGRUPAR_CAJAS bit,
     PRIMARY KEY (PARTE)
 );
 
@@ -4709,6 +4761,7 @@ CREATE TABLE TB_PARTES_PT (
     ETI_TEXTO_18 varchar(100),
     ETI_TEXTO_19 varchar(100),
     ETI_TEXTO_20 varchar(100),
+    MARCA varchar(50),
     PRIMARY KEY (PARTE, LINEA)
 );
 
@@ -5829,6 +5882,110 @@ CREATE TABLE UT_CodigosAlternativos (
     Observaciones text
 );
 
+-- The Excel exports (004 __Excelerator on the company's connection); Sistema.sql has it too.
+DROP TABLE IF EXISTS UT_Excelerator;
+CREATE TABLE UT_Excelerator (
+    Excelerator varchar(15) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    Tipo varchar(20),
+    ISql text,
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+-- The framework masters of the company's connection (004 __EstructuraFramework): events run
+-- on a master's actions, change requests, task queues, group types and control properties.
+CREATE TABLE UT_Eventos (
+    IdEvento int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Tipo varchar(50),
+    Desencadenador varchar(50),
+    Nombre varchar(100),
+    Accion text,
+    Condicion text,
+    Orden int,
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+-- UT_GestionCambios stands in Sistema.sql too (StrAuth's applications), see UT_ReglasGrid.
+DROP TABLE IF EXISTS UT_GestionCambios;
+CREATE TABLE UT_GestionCambios (
+    IdCambio int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Maestro varchar(100),
+    Registro varchar(100),
+    Asunto varchar(200),
+    Descripcion text,
+    Estado varchar(20),
+    IdApp int,
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+CREATE TABLE UT_GruposTipos (
+    TipoGrupo varchar(20) NOT NULL PRIMARY KEY,
+    Nombre varchar(100),
+    Maestro varchar(100),
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
+CREATE TABLE UT_PropiedadesControl (
+    Formulario varchar(100) NOT NULL,
+    Control varchar(100) NOT NULL,
+    Propiedad varchar(100) NOT NULL,
+    Usuario varchar(100) NOT NULL,
+    Perfil varchar(100) NOT NULL,
+    Valor varchar(250),
+    Nombre varchar(100),
+    UsuarioCrea varchar(25),
+    UsuarioModifica varchar(25),
+    UsuarioAnulacion varchar(25),
+    FechaCrea datetime,
+    FechaModifica datetime,
+    FechaAnulacion datetime,
+    Observaciones text,
+    PRIMARY KEY (Formulario, Control, Propiedad, Usuario, Perfil)
+);
+
+CREATE TABLE UT_Tareas (
+    IdTarea int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Maestro varchar(100),
+    Codigo varchar(100),
+    Nombre varchar(100),
+    Activacion varchar(20),
+    Accion text,
+    FechaPrevista datetime,
+    FechaEjecucion datetime,
+    Resultado varchar(100),
+    UsuarioCrea varchar(25),
+    FechaCrea datetime,
+    UsuarioModifica varchar(25),
+    FechaModifica datetime,
+    UsuarioAnulacion varchar(25),
+    FechaAnulacion datetime,
+    Observaciones text
+);
+
 CREATE TABLE UT_Fichas (
     Ficha varchar(20) NOT NULL,
     Nombre varchar(100),
@@ -6378,6 +6535,38 @@ CREATE TABLE DocControlTte (
     NumeroLineas int, KgNetoDoc float, KgBrutoDoc float, KgBrutoBascula float, Unidades float, Bultos float,
     Palets float, Cajas float, BandejasG float, BandejasP float, Contenedores float, Carros float, Perchas float,
     ObsExternas text, ObsInternas text, ObsTransporte text
+);
+
+-- Invoice types of purchases and sales (028 __Sistema.__TiposFactura: the invoice screen's list).
+CREATE TABLE D_Tipos_Factura (
+    TipoFra varchar(1) NOT NULL PRIMARY KEY,
+    Descripcion varchar(50),
+    Compra bit,
+    Venta bit,
+    Orden int,
+    FechaCrea datetime,
+    UsuarioCrea varchar(12),
+    FechaAnulacion datetime,
+    UsuarioAnulacion varchar(12),
+    FechaModifica datetime,
+    UsuarioModifica varchar(12),
+    Observacion text
+);
+
+-- Regions (028 __Sistema.__Comunidades: a region's country of origin).
+CREATE TABLE L_Comunidades (
+    Comunidad varchar(8) NOT NULL PRIMARY KEY,
+    Nombre varchar(50),
+    Pais varchar(4),
+    Simogan varchar(2),
+    CodPaisOrigen varchar(3),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime,
+    Observacion text
 );
 
 CREATE TABLE D_Tipos_Operacion (

@@ -36,6 +36,13 @@ CREATE TABLE G_Maestros (
     OBSERVACION text
 );
 
+-- The audit log's settings (DorraLor.__Log: one row, CODIGO '1').
+CREATE TABLE G_LOG_CFG (
+    CODIGO varchar(1) NOT NULL PRIMARY KEY,
+    DIAS int,
+    NUM_REGISTROS int
+);
+
 CREATE TABLE S_Acceso (
     Usuario varchar(20) NOT NULL,
     Empresa varchar(20) NOT NULL,
@@ -377,6 +384,21 @@ CREATE TABLE S_Puestos (
     PRIMARY KEY (Puesto)
 );
 
+-- The network points (Mantenimiento de usuarios).
+CREATE TABLE S_PuntosRed (
+    Codigo varchar(12) NOT NULL PRIMARY KEY,
+    Descripcion varchar(50),
+    Regleta varchar(12),
+    Usuario varchar(20),
+    Puesto varchar(3),
+    UsuarioCrea varchar(20),
+    FechaCrea datetime,
+    UsuarioAnulacion varchar(20),
+    FechaAnulacion datetime,
+    UsuarioModifica varchar(20),
+    FechaModifica datetime
+);
+
 CREATE TABLE S_Ramas (
     IdRama int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Nombre varchar(100),
@@ -685,6 +707,7 @@ CREATE TABLE T_Version (
 );
 
 -- Change management of StrAuth's applications (NorsaNia __Conexion.GestionCambios, filtered by IdApp).
+DROP TABLE IF EXISTS UT_GestionCambios;
 CREATE TABLE UT_GestionCambios (
     IdCambio int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Maestro varchar(100),
@@ -747,6 +770,7 @@ CREATE TABLE UT_Mail (
     Observaciones text
 );
 
+DROP TABLE IF EXISTS UT_Excelerator;
 CREATE TABLE UT_Excelerator (
     Excelerator varchar(15) NOT NULL PRIMARY KEY,
     Nombre varchar(100),

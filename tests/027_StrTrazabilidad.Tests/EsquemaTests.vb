@@ -1,0 +1,157 @@
+''' <summary>
+''' Jobs that read tables and columns of the shipped scripts (Sistema.sql, Empresa.sql), on the data
+''' the program starts with, and the program's own structure check on that data.
+''' </summary>
+Public Class EsquemaTests
+
+    <Fact>
+    Public Sub ComprobarEstructura_LlegaAlFinalSinMensajes()
+        Using b As New Base027
+            Dim f = b.Mostrar(New StrTrazabilidad.FComprobarBBDD)
+            ' Errors show their window, as in the program, instead of being thrown.
+            SW.Util.lanzarExcepcion = False
+            Try
+                Base027.Clic(f.BAceptar)
+            Finally
+                SW.Util.lanzarExcepcion = True
+            End Try
+            Dim resumen = f.ListaLogResumen.Items.Cast(Of Object).Select(Function(i) i.ToString).ToList
+            Assert.Equal("· OK - EMP1", resumen.Last)
+            ' Only its messages of what it checks (Sistema, each company).
+            Assert.All(b.Dialogos.Vistos, Sub(v) Assert.StartsWith("Mensaje: ", v))
+            Assert.Equal(b.ST.Core.Sistema.Version.Actual, b.ST.Core.Sistema.Version.UltimaVersion)
+        End Using
+    End Sub
+
+    ' Lista de albaranes › Actual › Generar Excel: the exports of type LorvaRa, read on the company's connection.
+    <Fact>
+    Public Sub Excelerator_MenuDeLasExportacionesDeLaEmpresa()
+        Using b As New Base027
+            b.Sql("DELETE FROM UT_Excelerator")
+            b.Sql("INSERT INTO UT_Excelerator (Excelerator, Nombre, Tipo, ISql) VALUES ('ALBV', 'Albaranes', 'LorvaRa', 'SELECT COD_PEDIDO FROM TB_PEDIDOS')")
+            Dim menu As New ToolStripMenuItem
+            Assert.True(New NorsaNia.__Excelerator(b.ST.Core.Conexion).CrearMenusExcelerator("LorvaRa", menu, True))
+            Assert.Equal("ALBV: Albaranes", menu.DropDownItems(0).Text)
+        End Using
+    End Sub
+
+    ' The audit log's Recortar log reads its settings, whose first reading writes the defaults.
+    <Fact>
+    Public Sub Log_RecortarLeeSuConfiguracion()
+        Using b As New Base027
+            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM G_LOG_CFG", False)
+            Assert.True(b.ST.Log.RecortarLog())
+            Assert.Equal("90", SL.__DB.__A_Texto(b.ST.Core.dbComunes.DimeValorCampo("SELECT DIAS FROM G_LOG_CFG WHERE CODIGO='1'")))
+        End Using
+    End Sub
+
+    ' Mantenimiento de usuarios, tab Puntos de red.
+    <Fact>
+    Public Sub Usuarios_PuntosDeRed()
+        Using b As New Base027
+            b.ST.Core.dbComunes.EjecutarSql("DELETE FROM S_PuntosRed", False)
+            b.ST.Core.dbComunes.EjecutarSql("INSERT INTO S_PuntosRed (Codigo, Descripcion, Puesto) VALUES ('R01', 'Roseta muelle', '001')", False)
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(f, "MantenimientoDeUsuariosToolStripMenuItem"))
+            Dim u = Base027.Abierto("FUsuarios")
+            DirectCast(Base027.Ctl(u, "TabC"), TabControl).SelectedIndex = 4
+            Base027.Pausa()
+            Dim g = DirectCast(Base027.Ctl(u, "GridListaPuntosRed"), DevExpress.XtraGrid.GridControl)
+            Assert.Equal("R01", DirectCast(g.MainView, DevExpress.XtraGrid.Views.Grid.GridView).GetRowCellValue(0, "Codigo"))
+        End Using
+    End Sub
+
+    ' An element made from a work part takes the part's data (its lot among them).
+    <Fact>
+    Public Sub Elemento_TomaLosDatosDelParte()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_PARTES WHERE PARTE='P88'")
+            b.Sql("INSERT INTO TB_PARTES (PARTE, NOMBRE, Lote, CH_AGRUPAR_CAJAS) VALUES ('P88', 'Despiece', 27, 1)")
+            Dim t = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("StrTrazabilidad.Elemento")
+            Dim e = Activator.CreateInstance(t)
+            t.GetProperty("ParteOrigen").SetValue(e, "P88")
+            t.GetProperty("LineaParteOrigen").SetValue(e, 1)
+            t.GetMethod("AsignarDatosParte").Invoke(e, Nothing)
+            Assert.Equal("27", CStr(t.GetProperty("LoteOrigen").GetValue(e)))
+        End Using
+    End Sub
+
+    ' Datos básicos de COMPRAS › Observaciones de recepción: the list, ordered by its code.
+    <Fact>
+    Public Sub ObservacionesDeRecepcion_Lista()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_COMPRAS_OBS_LISTA")
+            b.Sql("INSERT INTO TB_COMPRAS_OBS_LISTA (CODIGO, DESCRIPCION) VALUES ('2', 'Temperatura alta'), ('1', 'Embalaje roto')")
+            Dim codigos As String = ""
+            b.Dialogos.Acciones("FGrDatos") = Sub(g)
+                                                  codigos = String.Join(",", DirectCast(Base027.Ctl(g, "LV"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                                  g.Close()
+                                              End Sub
+            Base027.Clic(Base027.Ctl(b.Mostrar(New LorvaRa.FMain), "ComprasObservacionesRecepcionMenuItem"))
+            Base027.Pausa()
+            Assert.True(codigos = "1,2", codigos & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' Conceptos de calidad: a clicked concept fills the form, so it can be edited.
+    <Fact>
+    Public Sub ConceptosDeCalidad_ElConceptoElegidoSeEdita()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_CALIDAD_CONC")
+            b.Sql("INSERT INTO TB_CALIDAD_CONC (CONCEPTO, DESCRIPCION, VAL_DEFECTO) VALUES ('PH', 'Acidez', '5.8')")
+            Dim f = b.Mostrar(New LorvaRa.FCalidadConceptos)
+            Dim lv = DirectCast(Base027.Ctl(f, "LV"), ListView)
+            lv.Items(0).Selected = True
+            Base027.Pausa()
+            Assert.Equal("PH", f.TConcepto.Text)
+            Assert.Equal("5.8", f.TValorDefecto.Text)
+            Base027.Clic(f.TSB_Editar)
+            Assert.Empty(b.Dialogos.Vistos)
+        End Using
+    End Sub
+
+    ' Export of purchase notes to a text file, ordered by the format's field list.
+    <Fact>
+    Public Sub ExportacionTexto_OrdenadaPorSusCampos()
+        Using b As New Base027
+            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "exp88.txt")
+            IO.File.Delete(archivo)
+            b.Sql("DELETE FROM TB_ARCHIVOS_EXP WHERE CODIGO='EXP88'")
+            b.Sql("INSERT INTO TB_ARCHIVOS_EXP (CODIGO, Nombre, Tipo, CAMPOS1, tablas, Orden, CAMPOS_INDICE, ARCHIVO_DESTINO, SEP_CAMPOS) VALUES ('EXP88', 'Compras', 'ALBC', 'COD_TERCERO', 'TB_ALBC_CAB', 'COD_TERCERO DESC', 'COD_PEDIDO', '" & archivo & "', ';')")
+            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_PEDIDO IN ('C88A','C88B')")
+            b.Sql("INSERT INTO TB_ALBC_CAB (COD_PEDIDO, COD_TERCERO) VALUES ('C88A', 'PROV1'), ('C88B', 'PROV2')")
+            Dim m = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("StrTrazabilidad.ModExportacionTexto").GetMethod("ExportarAArchivoTexto")
+            m.Invoke(Nothing, {"ALBC", "COD_PEDIDO IN ('C88A','C88B')", "EXP88", 0})
+            Assert.Equal({"PROV2", "PROV1"}, IO.File.ReadAllLines(archivo).Select(Function(l) l.Trim(";"c).Trim))
+        End Using
+    End Sub
+
+    ' The article card keeps its cost centre as typed; its variants and the party's articles are kept too.
+    <Fact>
+    Public Sub Articulo_CentroDeCosteVariantesYArticulosDeTercero()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W88A'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W88A', 'Lomo W88')")
+            Dim e = b.Mostrar(New StrTrazabilidad.FArticulosEditar("W88A"))
+            DirectCast(Base027.Ctl(e, "TextBox39"), Control).Text = "CCV1"
+            Assert.True(CBool(Base027.Llamar(e, "GrabarDatos")))
+            Assert.Equal("CCV1", b.Valor("SELECT CCoste_C1 FROM ARTICULOS WHERE Cod_Articulo='W88A'"))
+            b.Sql("INSERT INTO TB_ART_VARIANTES (CodArticulo, Nombre) VALUES ('W88A', 'Loncheado')")
+            Assert.Equal(0, b.ST.Core.Empresa.ArtVariantes.WinPantallaSeleccionarVariante("W88A", Today))
+            Assert.NotNull(b.ST.Core.Empresa.ArticulosTercero.Nuevo({"COD_TERCERO", "COD_ARTICULO", "NOMBRE"}, {"T88", "W88A", "Lomo del cliente"}))
+            Assert.Equal("ADMIN", b.Valor("SELECT UsuarioCrea FROM TB_DESCRIP_ARTICULOS WHERE COD_TERCERO='T88' AND COD_ARTICULO='W88A'"))
+        End Using
+    End Sub
+
+    ' Diferencias de precios con tarifas: the delivery notes' lines with their header's dates.
+    <Fact>
+    Public Sub DiferenciasDePreciosConTarifas_SinAmbiguedad()
+        Using b As New Base027
+            Dim t = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("StrTrazabilidad.StrT.Doc+AlbV+Lista")
+            Dim m = t.GetMethod("DiferenciaPreciosConTarifasDetalle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+            Assert.True(CBool(m.Invoke(Nothing, {"", False, False, "C.COD_PEDIDO='NINGUNO'", "_EUR", "", "", Nothing})))
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("No hay registros"))
+        End Using
+    End Sub
+
+End Class
