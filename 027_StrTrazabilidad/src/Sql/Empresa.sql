@@ -1224,7 +1224,9 @@ CREATE TABLE MV_Partidas (
     -- The lot marked settled when its expected settlement is printed (Doc.MatV.Partidas.ImprimirLiqPrevistaDX).
     Liquidado bit,
     -- The party invoiced for the lot instead of its third party, read by the settlement (Doc.MatV.Partidas.GenerarLiquidacion).
-    CodTerceroFact varchar(12)
+    CodTerceroFact varchar(12),
+    EmailUsuario varchar(20),
+    EmailFecha datetime
 );
 
 CREATE TABLE MV_PartidasLin (
@@ -3565,6 +3567,7 @@ CREATE TABLE TB_DELEGACIONES (
     EAN2 varchar(50),
     N_REG_SANITARIO varchar(30),
     PROVINCIA varchar(50),
+    Almacen varchar(15),
     PRIMARY KEY (Empresa, Delegacion)
 );
 
@@ -3811,7 +3814,8 @@ CREATE TABLE TB_DESCRIP_ARTICULOS (
     UsuarioModifica varchar(20),
     FechaModifica datetime,
     UsuarioAnulacion varchar(20),
-    FechaAnulacion datetime
+    FechaAnulacion datetime,
+    AlbVLineaPorCadaUd bit
 );
 
 CREATE TABLE TB_DESCRIP_ARTICULOS2 (
@@ -4761,6 +4765,8 @@ CREATE TABLE TB_PARTES_PT (
     ETI_TEXTO_18 varchar(100),
     ETI_TEXTO_19 varchar(100),
     ETI_TEXTO_20 varchar(100),
+    LINEA_PR int,
+    PZ_OMITIR_ETI bit,
     MARCA varchar(50),
     PRIMARY KEY (PARTE, LINEA)
 );
@@ -5730,6 +5736,8 @@ CREATE TABLE TB_TIPOS_TERCERO (
     CCLI_ANTICIPOS varchar(20), CCLI_PROVISION varchar(20), CCLI_PAGOS_CUENTA varchar(20), CCLI_IRPF varchar(20), CCLI_IRPF_ALQUILER varchar(20),
     PREFIJO_CONT varchar(20), CUENTA_PROVEEDOR varchar(20), CUENTA_COMPRAS varchar(20), CPRO_ABONOS varchar(20), CPRO_EFECTOS_PAGAR varchar(20),
     CPRO_ANTICIPOS varchar(20), CPRO_IRPF varchar(20), CPRO_IRPF_ALQUILER varchar(20),
+    DiasPreparacionPrev int,
+    DiasCierrePrev int,
     PRIMARY KEY (COD_TIPO_TERCERO)
 );
 
