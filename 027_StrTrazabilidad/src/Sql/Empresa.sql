@@ -2755,7 +2755,8 @@ CREATE TABLE TB_ALM_MOV (
 CREATE TABLE TB_ALM_SALDOS (
     UBICACION varchar(50),
     COD_ARTICULO varchar(20),
-    KG_NETO decimal(18,4)
+    KG_NETO decimal(18,4),
+    PIEZAS int
 );
 
 CREATE TABLE TB_ARCHIVOS_EXP (
@@ -5738,6 +5739,8 @@ CREATE TABLE TB_TIPOS_TERCERO (
     CPRO_ANTICIPOS varchar(20), CPRO_IRPF varchar(20), CPRO_IRPF_ALQUILER varchar(20),
     DiasPreparacionPrev int,
     DiasCierrePrev int,
+    EXP_CONTROLAR_CADUCIDAD bit,
+    V_FacturarAlConformar bit,
     PRIMARY KEY (COD_TIPO_TERCERO)
 );
 
