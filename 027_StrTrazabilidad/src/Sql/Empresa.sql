@@ -1668,6 +1668,7 @@ CREATE TABLE P_InventarioCajas (
     FechaAsignacion datetime,
     CajasTorre int,
     TipoCaja varchar(20),
+    Usos int,
     PRIMARY KEY (IdCaja)
 );
 
