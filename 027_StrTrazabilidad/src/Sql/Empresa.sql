@@ -5716,6 +5716,14 @@ CREATE TABLE TB_TIPOS_CAJA (
     -- The lid's tare and the straps of a box of the type (ProduccionTiposCaja.TaraCaja).
     TaraTapa decimal(18,4),
     Flejes int,
+    -- The box picker's note and order (FrmSeleccionarCaja), the boxes a pallet labels itself at
+    -- (EnfardadoSacarEtiquetaManual), the box and pallet articles booked on a sales note (__Core.16).
+    Observacion varchar(255),
+    Orden int,
+    MinCajasEtiquetaAuto int,
+    CalcularEnAlbVenta bit,
+    CodArticuloCaja varchar(20),
+    CodArticuloPalet varchar(20),
     PRIMARY KEY (Codigo)
 );
 
@@ -5745,6 +5753,9 @@ CREATE TABLE TB_TIPOS_PALET (
     TaraEditable decimal(18,4),
     -- 1 for the types that are pallets (the regrouping's pallet picker lists those).
     Palet bit,
+    -- The pallet article booked on a sales note (__Core.16).
+    CalcularEnAlbVenta bit,
+    CodArticulo varchar(20),
     PRIMARY KEY (Codigo)
 );
 
