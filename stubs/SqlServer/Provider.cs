@@ -141,8 +141,8 @@ namespace SqlServerStandIn
         protected override DbTransaction BeginDbTransaction(IsolationLevel isolationLevel)
         {
             if (Transaction != null) throw new InvalidOperationException("SQL Server stand-in: a transaction is already open");
-            // Deferred (BEGIN), as SQL Server takes no lock until a statement touches a table.
-            Transaction = new StandInTransaction(this, Inner.BeginTransaction(IsolationLevel.ReadCommitted), isolationLevel);
+            // SQL Server holds nothing until the transaction writes: SQLite's BEGIN waits for the first write (Begin), reads before it hold no lock.
+            Transaction = new StandInTransaction(this, isolationLevel);
             return Transaction;
         }
 
@@ -263,11 +263,12 @@ namespace SqlServerStandIn
         readonly StandInConnection _c;
         readonly IsolationLevel _level;
         internal SqliteTransaction Inner;
-        internal StandInTransaction(StandInConnection c, SqliteTransaction inner, IsolationLevel level) { _c = c; Inner = inner; _level = level; }
+        internal StandInTransaction(StandInConnection c, IsolationLevel level) { _c = c; _level = level; }
+        internal SqliteTransaction Begin() => Inner ?? (Inner = _c.Inner.BeginTransaction(IsolationLevel.ReadCommitted));
         public override IsolationLevel IsolationLevel => _level;
         protected override DbConnection DbConnection => _c;
-        public override void Commit() { Inner.Commit(); _c.Transaction = null; }
-        public override void Rollback() { Inner.Rollback(); _c.Transaction = null; }
+        public override void Commit() { Inner?.Commit(); _c.Transaction = null; }
+        public override void Rollback() { Inner?.Rollback(); _c.Transaction = null; }
     }
 
     public sealed class StandInCommand : DbCommand
@@ -305,7 +306,7 @@ namespace SqlServerStandIn
             }
             ddl = t[1] == "D";
             _inner.Connection = _conn.Inner;
-            _inner.Transaction = _conn.Transaction?.Inner;
+            _inner.Transaction = t[0].TrimStart().StartsWith("SELECT", StringComparison.OrdinalIgnoreCase) ? _conn.Transaction?.Inner : _conn.Transaction?.Begin();
             _inner.CommandText = t[0];
             _columns = t[3];
             return t[0].Trim() != "";

@@ -89,4 +89,40 @@ Public Class BotonesCompras5Tests
         End Using
     End Sub
 
+    ' Exportación › traspaso with AlbCCodExport a transfer into this database (no BASE_DESTINO) whose
+    ' line copies each selected note's code into TB_GASTOS_COMPRAS: both notes go and are marked exported.
+    <Fact>
+    Public Sub Lista_TraspasoDeDosAlbaranes()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W89P'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('W89P', 'Proveedor W89', 'A')")
+            Dim cab = StrTrazabilidad.StrT.Doc.AlbC.Tabla("C")
+            Dim ej = b.ST.Core.DimeFecha(False).Year, dl = b.ST.Core.Sistema.Empresa.Delegacion
+            b.Sql("DELETE FROM " & cab & " WHERE COD_PEDIDO LIKE 'W89-%'")
+            For Each c In {"W89-1", "W89-2"}
+                b.Sql("INSERT INTO " & cab & " (COD_PEDIDO, SERIE, NUMERO, EMPRESA, DELEGACION, EJERCICIO, COD_TERCERO, FECHA_PEDIDO, FECHA_ENTREGA, TIPO) " &
+                      "VALUES ('" & c & "', 'PA', 89, 'EMP1', '" & dl & "', '" & ej & "', 'W89P', '" & ej & "-12-01', '" & ej & "-12-01', 'D')")
+            Next
+            b.Sql("DELETE FROM TB_GASTOS_COMPRAS")
+            b.Sql("DELETE FROM TB_TRASPASOS WHERE CODIGO='W89T'")
+            b.Sql("DELETE FROM TB_TRASPASO_LIN WHERE CODIGO='W89T'")
+            b.Sql("INSERT INTO TB_TRASPASOS (CODIGO) VALUES ('W89T')")
+            b.Sql("INSERT INTO TB_TRASPASO_LIN (CODIGO, LINEA, SQL1, CAMPO_ORIGEN, TABLA_DESTINO, CAMPO_DESTINO) VALUES " &
+                  "('W89T', 1, 'SELECT COD_PEDIDO FROM " & cab & " WHERE COD_PEDIDO=''~V1~''', 'COD_PEDIDO', 'TB_GASTOS_COMPRAS', 'COD_PEDIDO')")
+            Parametros(b, {"AlbCCodExport", "W89T"})
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "ComprasListaDePedidosMenuItem"))
+            Dim l = Base027.Abierto("FAlbCLista")
+            Ctrl(l, "TTercero").Text = "W89P"
+            Base027.Llamar(l, "RellenaLV")
+            Todas(l)
+            b.Dialogos.Acciones("Form") = Sub(w) Responder(w, Nothing)
+            Base027.Clic(Base027.Ctl(l, "ExportacionTraspasoMenuItem"))
+            Parametros(b, {"AlbCCodExport", Nothing})
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("2 EXPORTADOS"))
+            Assert.Equal("W89-1,W89-2", b.Valor("SELECT GROUP_CONCAT(COD_PEDIDO) FROM (SELECT COD_PEDIDO FROM TB_GASTOS_COMPRAS ORDER BY 1)"))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM " & cab & " WHERE COD_PEDIDO LIKE 'W89-%' AND CH_EXPORTADO=1"))
+        End Using
+    End Sub
+
 End Class
