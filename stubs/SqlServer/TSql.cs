@@ -245,9 +245,16 @@ namespace SqlServerStandIn
             switch (first)
             {
                 case "SET": case "PRINT": return new string[0];
-                case "USE": case "EXEC": case "EXECUTE": case "DECLARE": case "IF": case "WHILE": case "MERGE": case "BACKUP": case "RESTORE":
+                case "USE": case "EXEC": case "EXECUTE": case "DECLARE": case "IF": case "WHILE": case "MERGE": case "RESTORE":
                 case "GRANT": case "DENY": case "REVOKE": case "RAISERROR": case "BULK": case "DBCC": case "RETURN": case "GOTO":
                     throw NS(first);
+                case "BACKUP": // BACKUP DATABASE db TO DISK = 'file': SQLite writes a copy of the database into the file
+                    int d = Next(st, 0), disk = st.FindIndex(x => x.Kind == K.Str);
+                    if (!st[d].Is("DATABASE") || disk < 0) throw NS(first);
+                    var bd = N.Bare(st[Next(st, d)].Text);
+                    if (!bd.Equals(_c.Database, StringComparison.OrdinalIgnoreCase) && !_attach.Contains(bd)) _attach.Add(bd);
+                    _ddl = true;
+                    return new[] { "VACUUM " + (bd.Equals(_c.Database, StringComparison.OrdinalIgnoreCase) ? "main" : "[" + bd + "]") + " INTO " + st[disk] };
                 case "BEGIN": case "COMMIT": case "ROLLBACK":
                     if (Next(st, 0) >= 0 && !st[Next(st, 0)].Is("TRAN") && !st[Next(st, 0)].Is("TRANSACTION")) throw NS(first + " block");
                     return new[] { first };

@@ -123,4 +123,23 @@ Public Class MenuPrincipal2Tests
         End Using
     End Sub
 
+    ' Conexión › Copia de seguridad, to a file of the data folder: the copy is made, and opened as
+    ' a database it holds the company's rows.
+    <Fact>
+    Public Sub CopiaDeSeguridad_AbreComoLaEmpresa()
+        Using b As New Base027
+            Dim copia = IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), "CopiaW89.db")
+            IO.File.Delete(copia)
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            b.Dialogos.Acciones("Form") = Sub(w) Responder(w, copia)
+            Base027.Clic(Base027.Ctl(m, "BackUpDatabaseMenuItem"))
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("Copia finalizada"))
+            Dim c As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=CopiaW89", "CopiaW89")
+            Dim empresa = "SELECT GROUP_CONCAT(Puesto) FROM (SELECT Puesto FROM TB_BASCULAS ORDER BY Puesto, Bascula)"
+            Assert.NotEqual("", b.Valor(empresa))
+            Assert.Equal(b.Valor(empresa), SL.__DB.__A_Texto(c.DimeValorCampo(empresa)))
+            c.Conexion.Close()
+        End Using
+    End Sub
+
 End Class
