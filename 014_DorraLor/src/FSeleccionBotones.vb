@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Touch-screen choice: one large button per row of the table, showing its second column (or
-''' its first when there is only one). Pressing one closes with OK and leaves the row's first
+''' its first when there is only one or the second is empty). Pressing one closes with OK and leaves the row's first
 ''' column in z_SeleccionCodigo and the shown text in z_SeleccionNombre. coefW, coefH and coefF
 ''' scale the buttons' width, height and font.
 ''' </summary>
@@ -19,6 +19,7 @@ Public Class FSeleccionBotones
         For Each r As DataRow In dt.Rows
             Dim b As New DevExpress.XtraEditors.SimpleButton()
             b.Text = r(If(dt.Columns.Count > 1, 1, 0)).ToString
+            If b.Text = "" Then b.Text = r(0).ToString
             b.Tag = r(0).ToString
             b.Size = New Size(CInt(120 * coefW), CInt(50 * coefH))
             b.Font = New Font(Font.FontFamily, CSng(10 * coefF))

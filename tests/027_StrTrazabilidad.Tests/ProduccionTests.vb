@@ -327,4 +327,58 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' Pesaje por tipos on a parte, RISTRA checked: the piece's button asks the number of labels on
+    ' buttons 1 to 15, and the one of 3 weighs and labels the parte line's piece three times.
+    <Fact>
+    Public Sub PesajePorTipos_RistraImprimeLasEtiquetasElegidas()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "ristra-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 2.5")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM TB_ART_TIPOS WHERE Tipo='W89'")
+                b.Sql("INSERT INTO TB_ART_TIPOS (Tipo, Descripcion) VALUES ('W89', 'Embutidos')")
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W89C'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_ARTICULO, TIPO_PRECIO) VALUES ('W89C', 'Chorizo', 'W89', 0)")
+                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='CAM1'")
+                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre) VALUES ('CAM1', 'Camara 1')")
+                b.Sql("DELETE FROM TB_PARTES WHERE PARTE='PP-00089'")
+                b.Sql("INSERT INTO TB_PARTES (PARTE, NOMBRE, Tipo, Lote) VALUES ('PP-00089', 'Parte W89', 'D', '89')")
+                b.Sql("DELETE FROM TB_PARTES_PT WHERE PARTE='PP-00089'")
+                b.Sql("INSERT INTO TB_PARTES_PT (PARTE, LINEA, COD_CAJAS, COD_PIEZAS, ARTICULO) VALUES ('PP-00089', 1, 'W89C', 'W89C', 'Chorizo')")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='PZ1'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PIEZAS) VALUES ('PZ1', 'Pieza', '^XA^FD{CodArticulo}^FS^XZ', 1)")
+                Dim botones = ""
+                b.Dialogos.Acciones("FOpPesaje") =
+                    Sub(f)
+                        Base027.Ctl(f, "StrEtiquetado1").CodigoEtiqueta = "PZ1"
+                        Base027.Llamar(f, "CambiarParte", "PP-00089", False)
+                        Dim destino = DirectCast(Base027.Ctl(f, "CoDetalleDestino"), ComboBox)
+                        destino.SelectedIndex = destino.Items.Count - 1
+                        b.Dialogos.Acciones("XF_PesajePorTipos") =
+                            Sub(w)
+                                DirectCast(Base027.Ctl(w, "ChRistra"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                                Base027.Clic(w.Controls.Find("BTipo_0", True)(0))
+                                b.Dialogos.Acciones("FSeleccionBotones") = Sub(s)
+                                                                               Dim bs = Ctrl(s, "PanelBotones").Controls.Cast(Of Control)
+                                                                               botones = String.Join(",", bs.Select(Function(x) x.Text))
+                                                                               Base027.Clic(bs.First(Function(x) x.Text = "3"))
+                                                                           End Sub
+                                Base027.Clic(w.Controls.Find("SH_Boton_0", True)(0))
+                                w.Close()
+                            End Sub
+                        Base027.Clic(Base027.Ctl(f, "PesajePorTipoMenuItem"))
+                        f.Close()
+                    End Sub
+                StrTrazabilidad.StrT.Datos.Produccion.PantallaPiezas("", "", "")
+                Assert.True(String.Join(",", Enumerable.Range(1, 15)) = botones, botones & " // " & String.Join(" / ", b.Dialogos.Vistos))
+                Base027.Pausa(500)
+                Assert.Equal({"^XA^FDW89C^FS^XZ", "^XA^FDW89C^FS^XZ", "^XA^FDW89C^FS^XZ"}, Directory.GetFiles(carpeta).Select(Function(a) File.ReadAllText(a)).ToArray())
+            Finally
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
 End Class
