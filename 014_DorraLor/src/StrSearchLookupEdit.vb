@@ -226,6 +226,11 @@ Public Class StrSearchLookupEdit
         RaiseEvent EditValueChanged(Me, e)
     End Sub
 
+    ' The box takes the colour of its code, so a code marked as changed (red) marks the box.
+    Private Sub TCodigo_ForeColorChanged(sender As Object, e As EventArgs) Handles TCodigo.ForeColorChanged
+        ForeColor = TCodigo.ForeColor
+    End Sub
+
     Private Sub SLNombre_EditValueChanged(sender As Object, e As EventArgs) Handles SLNombre.EditValueChanged
         If _sincronizando Then Exit Sub
         Dim v = SLNombre.EditValue

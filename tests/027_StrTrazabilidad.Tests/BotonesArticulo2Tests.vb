@@ -45,4 +45,20 @@ Public Class BotonesArticulo2Tests
         End Using
     End Sub
 
+    ' Paletizado's Articulo palet: a finished article picked in its list is saved with the card and
+    ' shown when the card opens again.
+    <Fact>
+    Public Sub Articulo_ArticuloPaletSeGuarda()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('W89A','W89P')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, CH_PRODUCTO_TERMINADO) VALUES ('W89A', 'Lomo W89', 1), ('W89P', 'Palet W89', 1)")
+            Dim e = b.Mostrar(New StrTrazabilidad.FArticulosEditar("W89A"))
+            DirectCast(Base027.Ctl(e, "SL_CodArticuloPalet"), DorraLor.StrSearchLookupEdit).SearchLookupEdit.EditValue = "W89P"
+            Base027.Clic(Base027.Ctl(e, "BCerrar"))
+            Assert.Equal("W89P", b.Valor("SELECT CodArticuloPalet FROM ARTICULOS WHERE Cod_Articulo='W89A'"))
+            e = b.Mostrar(New StrTrazabilidad.FArticulosEditar("W89A"))
+            Assert.Equal("W89P", Texto(e, "SL_CodArticuloPalet"))
+        End Using
+    End Sub
+
 End Class
