@@ -4770,7 +4770,6 @@ CREATE TABLE TB_PARTES_PT (
     UDS_CAJA float, TARA_BQTA float, ETI_PLU varchar(20), CADF_DIAS int, ETI_EAN_TIPO varchar(10),
     ETI_EAN_PRE_IMPORTE varchar(20), ETI_EAN_PRE_PESO varchar(20), EAN_FABRICANTE varchar(20), PESO_FIJO float,
     ETI_PARAMETRO varchar(50), ETI_HIJA varchar(20), N_ETI_HIJA int, LOTE varchar(50), COD_CLIENTE varchar(20), CLASEPESO varchar(10),
-    MARCA varchar(10),
     ETI_TEXTO_1 varchar(100),
     ETI_TEXTO_2 varchar(100),
     ETI_TEXTO_3 varchar(100),
