@@ -166,8 +166,9 @@ Public Class VentasTests
     Public Sub AnalisisTerceroNuevoPedidoCompra_GrabaElPedidoDeCompraTecleado()
         Using b As New Base027
             Articulos(b)
-            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM TB_ALBC_CAB WHERE COD_TERCERO='PV1')")
-            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_TERCERO='PV1'")
+            ' The series' counter starts again, so no earlier note of the series may keep its codes.
+            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM TB_ALBC_CAB WHERE COD_TERCERO='PV1' OR COD_PEDIDO LIKE '%~A~%')")
+            b.Sql("DELETE FROM TB_ALBC_CAB WHERE COD_TERCERO='PV1' OR COD_PEDIDO LIKE '%~A~%'")
             b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC' AND Serie='A'")
             b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'A', 'EMP1', '01', '9999', 0, 0, 1)")
             Dim cod = "", titulo = ""
