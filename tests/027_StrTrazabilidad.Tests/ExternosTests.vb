@@ -136,31 +136,37 @@ Public Class ExternosTests
         End Using
     End Sub
 
-    ' Casación de albaranes (STR): receipt advices of notes A-1 (order P-1, 10 kg of CAS1, two
-    ' observations) and A-2 imported by its button, both pending with their observations joined;
-    ' the automatic match pairs A-1 with the closed note A-1 of the same order and quantity, so only
-    ' A-2 stays pending and the match is recorded.
+    ' Casación de albaranes (STR) with receipt advices of notes A-1 (order P-1, 12,5 kg of CAS1, two
+    ' observations) and A-2 imported by its button; the closed note A-1 of order P-1 has 12,5 kg.
+    Private Shared Function CasacionImportada(b As Base027) As StrTrazabilidad.XF_AlbVCasacion
+        If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
+        Directory.CreateDirectory(Carpeta)
+        For Each t In {"EDI_RecAdvCab", "EDI_RecAdvLin", "EDI_RecAdvObs", "EDI_Casacion", "TB_ELEM_PEDIDO WHERE COD_PEDIDO='CAS1'", "TB_PEDIDOS WHERE COD_PEDIDO='CAS1'", "ARTICULOS WHERE COD_ARTICULO='CAS1'"}
+            b.Sql("DELETE FROM " & t)
+        Next
+        b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE, EsEnvase) VALUES ('CAS1', 'Lomo', 0)")
+        b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, SIGES_CDSERIE, SIGES_CDNUMERO, REF_PED_CLIENTE, EDI_ORDER, FECHA_CIERRE) VALUES ('CAS1', 'A', '1', 'P-1', 'P-1', '2026-12-12')")
+        b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, KG_REAL, UD_REAL, TIPO_PRECIO) VALUES ('CAS1', 1, 'CAS1', 12.5, 2, '0')")
+        Dim f = Path.Combine(Carpeta, "RECADV_")
+        Parametros(b, {"EdiCom_RecAdvCab", f & "CAB.TXT"}, {"EdiCom_RecAdvEmb", f & "EMB.TXT"}, {"EdiCom_RecAdvLin", f & "LIN.TXT"}, {"EdiCom_RecAdvObs", f & "OBS.TXT"})
+        File.WriteAllText(f & "CAB.TXT", Registro(560, 1, "11", 46, "352", 52, "202612121000", 64, "202612121000", 111, "A-1", 146, "P-1") & vbCrLf &
+                                         Registro(560, 1, "12", 46, "352", 52, "202612121000", 64, "202612121000", 111, "A-2", 146, "P-2") & vbCrLf)
+        File.WriteAllText(f & "EMB.TXT", Registro(60, 1, "11", 11, "1") & vbCrLf)
+        File.WriteAllText(f & "LIN.TXT", Registro(1330, 1, "11", 11, "1", 21, "1", 31, "8410000000019", 103, "CAS1", 1189, "12500") & vbCrLf &
+                                         Registro(1330, 1, "12", 11, "1", 21, "1", 31, "8410000000019", 103, "CAS1", 1189, "5000") & vbCrLf)
+        File.WriteAllText(f & "OBS.TXT", Registro(370, 1, "11", 11, "1", 21, "Palet 1 con film roto") & vbCrLf & Registro(370, 1, "11", 11, "2", 21, "revisado & conforme") & vbCrLf)
+        Dim c = b.Mostrar(New StrTrazabilidad.XF_AlbVCasacion(StrTrazabilidad.XF_AlbVCasacion.TiposCasacion.STR))
+        DirectCast(Base027.Ctl(c, "BBI_ImportarRecAdv"), DevExpress.XtraBars.BarItem).PerformClick()
+        Return c
+    End Function
+
+    ' Both receipts pending with their observations joined; the automatic match pairs A-1 with the
+    ' note of the same order and the same 12,5 kg (no tolerance set), so only A-2 stays pending and
+    ' the match is recorded.
     <Fact>
     Public Sub Casacion_AutomaticaCasaElRecadvConSuAlbaran()
         Using b As New Base027
-            If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
-            Directory.CreateDirectory(Carpeta)
-            For Each t In {"EDI_RecAdvCab", "EDI_RecAdvLin", "EDI_RecAdvObs", "EDI_Casacion", "TB_ELEM_PEDIDO WHERE COD_PEDIDO='CAS1'", "TB_PEDIDOS WHERE COD_PEDIDO='CAS1'", "ARTICULOS WHERE COD_ARTICULO='CAS1'"}
-                b.Sql("DELETE FROM " & t)
-            Next
-            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE, EsEnvase) VALUES ('CAS1', 'Lomo', 0)")
-            b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, SIGES_CDSERIE, SIGES_CDNUMERO, REF_PED_CLIENTE, EDI_ORDER, FECHA_CIERRE) VALUES ('CAS1', 'A', '1', 'P-1', 'P-1', '2026-12-12')")
-            b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, KG_REAL, UD_REAL, TIPO_PRECIO) VALUES ('CAS1', 1, 'CAS1', 10, 2, '0')")
-            Dim f = Path.Combine(Carpeta, "RECADV_")
-            Parametros(b, {"EdiCom_RecAdvCab", f & "CAB.TXT"}, {"EdiCom_RecAdvEmb", f & "EMB.TXT"}, {"EdiCom_RecAdvLin", f & "LIN.TXT"}, {"EdiCom_RecAdvObs", f & "OBS.TXT"})
-            File.WriteAllText(f & "CAB.TXT", Registro(560, 1, "11", 46, "352", 52, "202612121000", 64, "202612121000", 111, "A-1", 146, "P-1") & vbCrLf &
-                                             Registro(560, 1, "12", 46, "352", 52, "202612121000", 64, "202612121000", 111, "A-2", 146, "P-2") & vbCrLf)
-            File.WriteAllText(f & "EMB.TXT", Registro(60, 1, "11", 11, "1") & vbCrLf)
-            File.WriteAllText(f & "LIN.TXT", Registro(1330, 1, "11", 11, "1", 21, "1", 31, "8410000000019", 103, "CAS1", 1189, "10000") & vbCrLf &
-                                             Registro(1330, 1, "12", 11, "1", 21, "1", 31, "8410000000019", 103, "CAS1", 1189, "5000") & vbCrLf)
-            File.WriteAllText(f & "OBS.TXT", Registro(370, 1, "11", 11, "1", 21, "Palet 1 con film roto") & vbCrLf & Registro(370, 1, "11", 11, "2", 21, "revisado & conforme") & vbCrLf)
-            Dim c = b.Mostrar(New StrTrazabilidad.XF_AlbVCasacion(StrTrazabilidad.XF_AlbVCasacion.TiposCasacion.STR))
-            DirectCast(Base027.Ctl(c, "BBI_ImportarRecAdv"), DevExpress.XtraBars.BarItem).PerformClick()
+            Dim c = CasacionImportada(b)
             Dim edi = DirectCast(Base027.Ctl(c, "_gridCabEdi"), DorraLor.XtraGridManager).GridV
             Dim pendientes = Function() Enumerable.Range(0, edi.RowCount).Select(Function(i) edi.GetDataRow(i)("NumAlbaran") & ":" & edi.GetDataRow(i)("Observaciones").ToString).ToArray
             Assert.Equal({"A-1:Palet 1 con film roto / revisado &amp; conforme / ", "A-2:"}, pendientes())

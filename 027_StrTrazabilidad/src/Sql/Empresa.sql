@@ -563,7 +563,7 @@ CREATE TABLE EDI_RecAdvLin (
     FechaAnulacion datetime,
     Observacion text,
     IdCabecera int,
-    CANTACEPTADA varchar(50),
+    CANTACEPTADA decimal(18,4),
     RefCliente varchar(50),
     Ean varchar(20),
     IdEmbalaje varchar(35),
