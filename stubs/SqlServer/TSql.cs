@@ -34,6 +34,7 @@ namespace SqlServerStandIn
         HashSet<string> _tables = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
         bool _ddl;
         string _columns;
+        string _seed;
 
         public TSql(StandInConnection c) { _c = c; }
 
@@ -949,6 +950,7 @@ namespace SqlServerStandIn
             int grp = Next(st, name);
             var defs = Args(st[grp]);
             string identity = null;
+            _seed = "1";
             var outDefs = new List<string>();
             var pks = new List<List<N>>();
             foreach (var d in defs)
@@ -978,7 +980,11 @@ namespace SqlServerStandIn
                 }
                 outDefs[i] = Text(d);
             }
-            return "CREATE TABLE " + st[name] + " (" + string.Join(", ", outDefs.Where(x => x != null)) + ")";
+            var create = "CREATE TABLE " + st[name] + " (" + string.Join(", ", outDefs.Where(x => x != null)) + ")";
+            // IDENTITY(seed, ...): the table's AUTOINCREMENT counter starts below the seed, so its first id is the seed.
+            if (identity == null || !long.TryParse(_seed, out var seed) || seed <= 1) return create;
+            var prefix = st[name].Parts != null ? st[name].Parts[0] + "." : "";
+            return create + ";\nINSERT INTO " + prefix + "sqlite_sequence (name, seq) VALUES ('" + st[name].Last + "', " + (seed - 1) + ")";
         }
 
         static void CleanConstraint(List<N> d)
@@ -1020,7 +1026,7 @@ namespace SqlServerStandIn
             {
                 var n = d[i];
                 if (n.Kind == K.Ws) continue;
-                if (n.Is("IDENTITY")) { identity = true; if (Next(d, i) > 0 && d[Next(d, i)].Kind == K.Group) i = Next(d, i); continue; }
+                if (n.Is("IDENTITY")) { identity = true; if (Next(d, i) > 0 && d[Next(d, i)].Kind == K.Group) { i = Next(d, i); _seed = Text(Args(d[i])[0]); } continue; }
                 if (n.Is("CLUSTERED") || n.Is("NONCLUSTERED") || n.Is("ROWGUIDCOL") || n.Is("SPARSE")) continue;
                 if (n.Is("NOT") && Next(d, i) > 0 && d[Next(d, i)].Is("FOR")) { i = Next(d, Next(d, Next(d, i))); continue; }
                 if (n.Is("COLLATE")) { rest.Append(" COLLATE NOCASE"); collate = true; i = Next(d, i); continue; }

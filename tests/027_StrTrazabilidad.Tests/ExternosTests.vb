@@ -177,6 +177,31 @@ Public Class ExternosTests
         End Using
     End Sub
 
+    ' Confirmar casación on the matched note (second tab) gives it the match's id, which is over
+    ' 1000 as the confirmation tells it from a route order, and the Casados tab then shows the note
+    ' under its match.
+    <Fact>
+    Public Sub Casacion_ConfirmarAsignaLaCasacionAlAlbaran()
+        Using b As New Base027
+            Dim c = CasacionImportada(b)
+            Base027.Clic(Base027.Ctl(c, "BCasacionAutomatica"))
+            Dim id = b.Valor("SELECT IdCasacion FROM EDI_Casacion")
+            Assert.True(CInt(id) > 1000, id)
+            Dim tabs = DirectCast(Base027.Ctl(c, "XtraTabC"), DevExpress.XtraTab.XtraTabControl)
+            tabs.SelectedTabPageIndex = 1
+            Dim temp = DirectCast(Base027.Ctl(c, "_gridCabCasadosTemp"), DorraLor.XtraGridManager).GridV
+            temp.SelectRow(0)
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(c, "BConfirmarCasacion"))
+            Assert.Equal(id, b.Valor("SELECT IdCasacion FROM TB_PEDIDOS WHERE COD_PEDIDO='CAS1'"))
+            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("Error"))
+            tabs.SelectedTabPageIndex = 2
+            DirectCast(Base027.Ctl(c, "_gridCasacion"), DorraLor.XtraGridManager).GridV.SelectRow(0)
+            Dim casados = DirectCast(Base027.Ctl(c, "_gridCabSgiCasados"), DorraLor.XtraGridManager).GridV
+            Assert.Equal("CAS1", casados.GetDataRow(0)("Cod_Pedido").ToString)
+        End Using
+    End Sub
+
     ' SGI's database (stubs/SGI) made afresh, and the company's StrSincro template SGI1 that the
     ' parameter AlbVSincroSGI names: each order (alias C, as the export's condition names it) into
     ' SGI's PEDIDOS_STR, the order marked FechaSincroSGI once inserted.

@@ -458,7 +458,7 @@ CREATE TABLE D_NEXUS_CAMPOS_EXP (
 );
 
 CREATE TABLE EDI_Casacion (
-    IdCasacion int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    IdCasacion int IDENTITY(1001,1) NOT NULL PRIMARY KEY,
     Nombre varchar(100),
     UsuarioCrea varchar(20),
     FechaCrea datetime,
