@@ -508,4 +508,33 @@ Public Class VentasTests
         End Using
     End Sub
 
+    ' Comparativos by article: each article's units, kilos and amount in the closed notes' lines of
+    ' the first period beside those of the second (two articles sold to two customers).
+    <Fact>
+    Public Sub Comparativos_ArticulosDeDosPeriodos()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_ELEM_PEDIDO WHERE COD_PEDIDO LIKE 'W91%'")
+            b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO LIKE 'W91%'")
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO IN ('W91A', 'W91B')")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE) VALUES ('W91A', 'Lomo'), ('W91B', 'Paleta')")
+            Dim empresa = b.ST.Core.Sistema.Empresa.Codigo
+            For Each p In {({"W911", "C1", "2026-02-10"}), ({"W912", "C2", "2026-02-12"}), ({"W913", "C1", "2026-01-10"})}
+                b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, EMPRESA, COD_TERCERO, FECHA_ENTREGA, FECHA_CIERRE) VALUES ('" & p(0) & "', '" & empresa & "', '" & p(1) & "', '" & p(2) & "', '" & p(2) & "')")
+            Next
+            For Each l In {"'W911', 1, 'W91A', 3, 6, 30", "'W912', 1, 'W91A', 1, 2, 10", "'W912', 2, 'W91B', 4, 8, 40", "'W913', 1, 'W91A', 2, 5, 20"}
+                b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, UD_REAL, KG_REAL, BASE_EUR) VALUES (" & l & ")")
+            Next
+            Dim f = b.Mostrar(New StrTrazabilidad.FAlbVComparativos)
+            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {EventArgs.Empty})
+            DirectCast(Ctrl(f, "OTipoLista_0"), RadioButton).Checked = True
+            Escribir(f, "TFecha_0", Format(#2/1/2026#, "d")) : Escribir(f, "TFecha_1", Format(#2/28/2026#, "d"))
+            Escribir(f, "TFecha_2", Format(#1/1/2026#, "d")) : Escribir(f, "TFecha_3", Format(#1/31/2026#, "d"))
+            Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
+            Dim filas = DirectCast(Ctrl(f, "LV"), ListView).Items.Cast(Of ListViewItem).Where(Function(i) i.Text Like "W91*").
+                Select(Function(i) String.Join("|", {0, 2, 3, 5, 6, 7, 9}.Select(Function(c) i.SubItems(c).Text))).ToArray
+            Assert.True({"W91A|4|" & Format(8, "0.00") & "|" & Format(40, "0.00") & "|2|" & Format(5, "0.00") & "|" & Format(20, "0.00"),
+                         "W91B|4|" & Format(8, "0.00") & "|" & Format(40, "0.00") & "|||"}.SequenceEqual(filas), String.Join(" / ", b.Dialogos.Vistos.Concat(filas)))
+        End Using
+    End Sub
+
 End Class

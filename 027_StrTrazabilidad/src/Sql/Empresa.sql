@@ -4827,7 +4827,6 @@ CREATE TABLE TB_PEDIDOS (
     CENTRO_COSTE varchar(20),
     CENTRO_COSTE2 varchar(20),
     CENTRO_COSTE3 varchar(20),
-    COD_ARTICULO varchar(20),
     Expediente varchar(50),
     COD_RUTA varchar(20),
     TIPO_PEDIDO varchar(20),
