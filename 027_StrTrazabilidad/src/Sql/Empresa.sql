@@ -458,7 +458,7 @@ CREATE TABLE D_NEXUS_CAMPOS_EXP (
 );
 
 CREATE TABLE EDI_Casacion (
-    IdCasacion int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    IdCasacion int IDENTITY(1001,1) NOT NULL PRIMARY KEY,
     Nombre varchar(100),
     UsuarioCrea varchar(20),
     FechaCrea datetime,
@@ -563,7 +563,7 @@ CREATE TABLE EDI_RecAdvLin (
     FechaAnulacion datetime,
     Observacion text,
     IdCabecera int,
-    CANTACEPTADA varchar(50),
+    CANTACEPTADA decimal(18,4),
     RefCliente varchar(50),
     Ean varchar(20),
     IdEmbalaje varchar(35),
@@ -4827,7 +4827,6 @@ CREATE TABLE TB_PEDIDOS (
     CENTRO_COSTE varchar(20),
     CENTRO_COSTE2 varchar(20),
     CENTRO_COSTE3 varchar(20),
-    COD_ARTICULO varchar(20),
     Expediente varchar(50),
     COD_RUTA varchar(20),
     TIPO_PEDIDO varchar(20),
