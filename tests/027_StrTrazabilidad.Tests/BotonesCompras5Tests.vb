@@ -125,4 +125,19 @@ Public Class BotonesCompras5Tests
         End Using
     End Sub
 
+    ' A transfer whose destination is another database's connection string (ODBC) keeps that text:
+    ' the transfers' list shows it as the definition's destination.
+    <Fact>
+    Public Sub Traspaso_DestinoEnOtraBaseDeDatos()
+        Using b As New Base027
+            Dim destino = "Driver={SQL Server};Server=(local);Database=Empresa2"
+            b.Sql("DELETE FROM TB_TRASPASOS WHERE CODIGO='W95T'")
+            b.ST.Core.dbE.NuevoRegistro("TB_TRASPASOS", {"CODIGO", "BASE_DESTINO"}, {"W95T", destino})
+            Dim f = b.Mostrar(New StrTrazabilidad.FTraspasos)
+            Dim lv = DirectCast(Base027.Ctl(f, "LV"), ListView)
+            Dim col = lv.Columns.Cast(Of ColumnHeader).First(Function(c) c.Text = "BASE_DESTINO").Index
+            Assert.Equal(destino, lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "W95T").SubItems(col).Text)
+        End Using
+    End Sub
+
 End Class

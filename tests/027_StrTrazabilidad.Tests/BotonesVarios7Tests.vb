@@ -132,4 +132,34 @@ Public Class BotonesVarios7Tests
         End Using
     End Sub
 
+    ' Lots: Enviar por email mails the lot's file to its party, counts it sent and marks the lot
+    ' with who sent it.
+    <Fact>
+    Public Sub Partidas_EnviarPorEmailMarcaLaPartida()
+        Using b As New Base027
+            Dim dir = IO.Path.Combine(IO.Path.GetTempPath, "MatV-" & Guid.NewGuid.ToString("N"))
+            IO.Directory.CreateDirectory(dir)
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W95G'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION, EMAIL) VALUES ('W95G', 'Ganadero W95', 'A', 'ganadero@w95.es')")
+            b.Sql("INSERT INTO MV_Partidas (Empresa, Delegacion, Fecha, CodTercero, Estado) VALUES ('EMP1', '01', '2026-12-01', 'W95G', 'D')")
+            Dim id = CInt(b.Valor("SELECT MAX(Id) FROM MV_Partidas WHERE CodTercero='W95G'"))
+            Parametros(b, {"MatVRutaCarpetaPdf", dir}, {"MailMatV_Archivo", "Partida_{{ID}}.xls"}, {"Mail_SmtpServidor", "localhost"}, {"Mail_De", "matadero@hk.es"},
+                       {"Mail_SmtpPassword", "x"}, {"MailMatV_Para", "##EMAIL##"})
+            b.Dialogos.Acciones("FrmDocEmail") = Sub(w) DirectCast(Base027.Ctl(w, "BBI_Enviar"), DevExpress.XtraBars.BarItem).PerformClick()
+            Dim lista = ""
+            b.Dialogos.Acciones("FListaMensajes") = Sub(w)
+                                                        lista = DirectCast(w, SW.FListaMensajes).TextoLineas()
+                                                        w.Close()
+                                                    End Sub
+            Dim antes = Correos()
+            Assert.True(b.ST.Core.Empresa.MatV.Partidas.EnviarPorEmail({id}))
+            Parametros(b, {"MatVRutaCarpetaPdf", Nothing}, {"MailMatV_Archivo", Nothing}, {"Mail_SmtpServidor", Nothing}, {"Mail_De", Nothing},
+                       {"Mail_SmtpPassword", Nothing}, {"MailMatV_Para", Nothing})
+            IO.Directory.Delete(dir, True)
+            Assert.Contains("ganadero@w95.es", IO.File.ReadAllText(Correos().Except(antes).Single))
+            Assert.True(lista.Contains("1 documentos enviados") AndAlso Not lista.Contains("no puedieron"), lista)
+            Assert.Equal("ADMIN", b.Valor("SELECT EmailUsuario FROM MV_Partidas WHERE Id=" & id))
+        End Using
+    End Sub
+
 End Class

@@ -154,4 +154,58 @@ Public Class EsquemaTests
         End Using
     End Sub
 
+    ' Procesar archivos: a file in a process's folder gives its variables from the line, position
+    ' and length defined (trimmed where asked), runs the action with them and is moved to RutaOk.
+    <Fact>
+    Public Sub ProcesarArchivos_VariablesAccionYArchivoMovido()
+        Using b As New Base027
+            Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "Proc-" & Guid.NewGuid.ToString("N"))
+            IO.Directory.CreateDirectory(IO.Path.Combine(dir, "ok"))
+            IO.File.WriteAllText(IO.Path.Combine(dir, "a.txt"), "ELEM0042" & vbCrLf & "UBI  P3  " & vbCrLf)
+            b.Sql("DELETE FROM UT_ProcesoArchivos")
+            b.Sql("DELETE FROM UT_ProcesoArchivosVar")
+            b.Sql("INSERT INTO UT_ProcesoArchivos (Proceso, Accion, RutaOk, Ruta, Filtro, SegundosComprobacion) VALUES ('P95', " &
+                  "'SQL:UPDATE TB_CALIDAD_CONC SET DESCRIPCION=''{{E}}/{{U}}'' WHERE CONCEPTO=''P95''', 'ok', '" & dir & "', '*.txt', 1)")
+            b.Sql("INSERT INTO UT_ProcesoArchivosVar (Proceso, Variable, Linea, Posicion, Longitud, Recortar) VALUES ('P95', 'E', 1, 5, 4, 0), ('P95', 'U', 2, 4, 5, 1)")
+            b.Sql("DELETE FROM TB_CALIDAD_CONC WHERE CONCEPTO='P95'")
+            b.Sql("INSERT INTO TB_CALIDAD_CONC (CONCEPTO) VALUES ('P95')")
+            Dim f = b.Mostrar(New StrTrazabilidad.XF_ProcesarArchivos)
+            DirectCast(Base027.Ctl(f, "BBI_Iniciar"), DevExpress.XtraBars.BarItem).PerformClick()
+            Dim fin = Now.AddSeconds(10)
+            Do While IO.File.Exists(IO.Path.Combine(dir, "a.txt")) AndAlso Now < fin
+                Base027.Pausa(200)
+            Loop
+            DirectCast(Base027.Ctl(f, "BBI_Detener"), DevExpress.XtraBars.BarItem).PerformClick()
+            Dim log = String.Join(" / ", DirectCast(Base027.Ctl(f, "ListLog"), DevExpress.XtraEditors.ListBoxControl).Items.Cast(Of Object))
+            Assert.True("0042/P3" = b.Valor("SELECT DESCRIPCION FROM TB_CALIDAD_CONC WHERE CONCEPTO='P95'"), log)
+            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "ok", "a.txt")), log)
+            b.Sql("DELETE FROM UT_ProcesoArchivos")
+            IO.Directory.Delete(dir, True)
+        End Using
+    End Sub
+
+    ' Fichas de calidad: Editar on a sheet's line saves the line, and the lines list shows it changed.
+    <Fact>
+    Public Sub FichasDeCalidad_LineaEditada()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_CALIDAD WHERE CODIGO='F95'")
+            b.Sql("DELETE FROM TB_CALIDAD_LIN WHERE CODIGO='F95'")
+            b.Sql("INSERT INTO TB_CALIDAD (CODIGO, DESCRIPCION) VALUES ('F95', 'Canales')")
+            b.Sql("INSERT INTO TB_CALIDAD_LIN (CODIGO, CONCEPTO, OBLIGATORIO, ORDEN) VALUES ('F95', 'PH', 'S', 1), ('F95', 'TEMP', 'N', 2)")
+            Dim f = b.Mostrar(New LorvaRa.FFichasCalidad)
+            DirectCast(Base027.Ctl(f, "LV"), ListView).Items.Cast(Of ListViewItem).First(Function(i) i.Text = "F95").Selected = True
+            Base027.Pausa()
+            Dim lin = DirectCast(Base027.Ctl(f, "LVLin"), ListView)
+            Dim temp = Function() lin.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "TEMP")
+            temp().Selected = True
+            b.Dialogos.Acciones("FEdRegistro") = Sub(w)
+                                                     DirectCast(Base027.Ctl(w, "_cajas"), Dictionary(Of String, Control))("OBLIGATORIO").Text = "S"
+                                                     Base027.Clic(Base027.Ctl(w, "BAceptar"))
+                                                 End Sub
+            Base027.Clic(Base027.Ctl(f, "TSB_LineaEditar"))
+            Base027.Pausa()
+            Assert.True("S" = temp().SubItems(2).Text, String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class

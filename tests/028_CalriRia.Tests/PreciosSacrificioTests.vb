@@ -27,4 +27,25 @@ Public Class PreciosSacrificioTests
         End Using
     End Sub
 
+    ' A parameter changed in its master writes its history (value and date); a price recalculated
+    ' for an earlier date takes the value the parameter had on that date.
+    <Fact>
+    Public Sub UnPrecioRecalculadoAUnaFechaTomaElParametroDeEntonces()
+        Using b As New Base
+            b.Sql("DELETE FROM MV_TarifasPrecios")
+            b.Sql("DELETE FROM MV_TarifasParametros")
+            b.Sql("DELETE FROM MV_TarifasParametrosH")
+            b.Sql("INSERT INTO MV_TarifasParametros (Parametro, Nombre, Valor) VALUES ('LONJA', 'Lonja', '4.1')")
+            b.Sql("INSERT INTO MV_TarifasParametrosH (Parametro, Valor, Fecha) VALUES ('LONJA', 4.1, '2026-01-01')")
+            b.Sql("INSERT INTO MV_TarifasPrecios (IdTarifa, ValidoDesde, PrecioEur, Formula, Formato) VALUES (7, '2026-01-01', 0, '#[LONJA]', '0.00')")
+            Dim parametros = b.Core.Empresa.MatV.Tarifas.Precios.Parametros
+            Assert.True(parametros.Actualizar("LONJA", {"Valor"}, {"4.6"}), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM MV_TarifasParametrosH WHERE Parametro='LONJA' AND Fecha IS NOT NULL"))
+            Assert.Equal(4.6D, parametros.DimeValorParametro("LONJA", Today.AddDays(1)))
+            Dim n = 0
+            Assert.True(b.Core.Empresa.MatV.Tarifas.Precios.RecalcularPreciosConParametros(#2026-02-01#, 7, n, Nothing))
+            Assert.Equal("4.1", b.Valor("SELECT PrecioEur FROM MV_TarifasPrecios WHERE ValidoHasta IS NULL"))
+        End Using
+    End Sub
+
 End Class

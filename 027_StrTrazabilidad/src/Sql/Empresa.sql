@@ -1197,6 +1197,8 @@ CREATE TABLE MV_Partidas (
     N_Animales int,
     FechaCrea datetime,
     UsuarioCrea varchar(10),
+    FechaModifica datetime,
+    UsuarioModifica varchar(10),
     Observacion text,
     TipoLiquidacion varchar(15),
     FechaLiquidacion datetime,
@@ -1563,6 +1565,9 @@ CREATE TABLE MV_TarifasParametros (
 
 CREATE TABLE MV_TarifasParametrosH (
     IdParametro int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Parametro varchar(15),
+    Valor decimal(18,4),
+    Fecha datetime,
     UsuarioCrea varchar(20),
     FechaCrea datetime,
     UsuarioModifica varchar(20),
@@ -3286,9 +3291,9 @@ CREATE TABLE TB_CALIDAD_CONC (
 );
 
 CREATE TABLE TB_CALIDAD_LIN (
+    CODIGO varchar(20),
     CONCEPTO varchar(100),
     OBLIGATORIO varchar(50),
-    CODIGO varchar(20),
     ORDEN int
 );
 
@@ -5818,8 +5823,8 @@ CREATE TABLE TB_TRASPASOS (
     VARIABLE3 varchar(50),
     VARIABLE4 varchar(50),
     VARIABLE5 varchar(50),
-    BASE_ORIGEN decimal(18,4),
-    BASE_DESTINO decimal(18,4),
+    BASE_ORIGEN varchar(250),
+    BASE_DESTINO varchar(250),
     CH_ACTUALIZAR bit,
     ACCION1_OK varchar(50),
     ACCION2_OK varchar(50),
@@ -6122,6 +6127,10 @@ CREATE TABLE UT_ProcesoArchivosVar (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
+    Linea int,
+    Posicion int,
+    Longitud int,
+    Recortar bit,
     PRIMARY KEY (Proceso, Variable)
 );
 
