@@ -1197,8 +1197,6 @@ CREATE TABLE MV_Partidas (
     N_Animales int,
     FechaCrea datetime,
     UsuarioCrea varchar(10),
-    FechaModifica datetime,
-    UsuarioModifica varchar(10),
     Observacion text,
     TipoLiquidacion varchar(15),
     FechaLiquidacion datetime,
@@ -1246,7 +1244,9 @@ CREATE TABLE MV_Partidas (
     -- The party invoiced for the lot instead of its third party, read by the settlement (Doc.MatV.Partidas.GenerarLiquidacion).
     CodTerceroFact varchar(12),
     EmailUsuario varchar(20),
-    EmailFecha datetime
+    EmailFecha datetime,
+    UsuarioModifica varchar(10),
+    FechaModifica datetime
 );
 
 CREATE TABLE MV_PartidasLin (
