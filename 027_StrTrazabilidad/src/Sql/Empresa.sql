@@ -1244,7 +1244,9 @@ CREATE TABLE MV_Partidas (
     -- The party invoiced for the lot instead of its third party, read by the settlement (Doc.MatV.Partidas.GenerarLiquidacion).
     CodTerceroFact varchar(12),
     EmailUsuario varchar(20),
-    EmailFecha datetime
+    EmailFecha datetime,
+    UsuarioModifica varchar(10),
+    FechaModifica datetime
 );
 
 CREATE TABLE MV_PartidasLin (
@@ -1563,6 +1565,9 @@ CREATE TABLE MV_TarifasParametros (
 
 CREATE TABLE MV_TarifasParametrosH (
     IdParametro int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Parametro varchar(15),
+    Valor decimal(18,4),
+    Fecha datetime,
     UsuarioCrea varchar(20),
     FechaCrea datetime,
     UsuarioModifica varchar(20),
@@ -3286,9 +3291,9 @@ CREATE TABLE TB_CALIDAD_CONC (
 );
 
 CREATE TABLE TB_CALIDAD_LIN (
+    CODIGO varchar(20),
     CONCEPTO varchar(100),
     OBLIGATORIO varchar(50),
-    CODIGO varchar(20),
     ORDEN int
 );
 
@@ -5817,8 +5822,8 @@ CREATE TABLE TB_TRASPASOS (
     VARIABLE3 varchar(50),
     VARIABLE4 varchar(50),
     VARIABLE5 varchar(50),
-    BASE_ORIGEN decimal(18,4),
-    BASE_DESTINO decimal(18,4),
+    BASE_ORIGEN varchar(250),
+    BASE_DESTINO varchar(250),
     CH_ACTUALIZAR bit,
     ACCION1_OK varchar(50),
     ACCION2_OK varchar(50),
@@ -6121,6 +6126,10 @@ CREATE TABLE UT_ProcesoArchivosVar (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
+    Linea int,
+    Posicion int,
+    Longitud int,
+    Recortar bit,
     PRIMARY KEY (Proceso, Variable)
 );
 
