@@ -125,18 +125,29 @@ Public Class BotonesCompras5Tests
         End Using
     End Sub
 
-    ' A transfer whose destination is another database's connection string (ODBC) keeps that text:
-    ' the transfers' list shows it as the definition's destination.
+    ' A transfer whose destination is another database's connection string (ODBC, the SQLite driver
+    ' on the second company's file) keeps that text, shown as the definition's destination, and
+    ' Ejecutar writes its line there: the definition's own code copied into that database.
     <Fact>
     Public Sub Traspaso_DestinoEnOtraBaseDeDatos()
         Using b As New Base027
-            Dim destino = "Driver={SQL Server};Server=(local);Database=Empresa2"
+            b.Empresa2()
+            Dim destino = "Driver=SQLite3;Database=" & IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), "Empresa2.db")
             b.Sql("DELETE FROM TB_TRASPASOS WHERE CODIGO='W95T'")
+            b.Sql("DELETE FROM TB_TRASPASO_LIN WHERE CODIGO='W95T'")
             b.ST.Core.dbE.NuevoRegistro("TB_TRASPASOS", {"CODIGO", "BASE_DESTINO"}, {"W95T", destino})
+            b.ST.Core.dbE.NuevoRegistro("TB_TRASPASO_LIN", {"CODIGO", "LINEA", "SQL1", "CAMPO_ORIGEN", "TABLA_DESTINO", "CAMPO_DESTINO"},
+                                        {"W95T", 1, "SELECT CODIGO FROM TB_TRASPASOS WHERE CODIGO='W95T'", "CODIGO", "TB_TRASPASOS", "CODIGO"})
             Dim f = b.Mostrar(New StrTrazabilidad.FTraspasos)
             Dim lv = DirectCast(Base027.Ctl(f, "LV"), ListView)
             Dim col = lv.Columns.Cast(Of ColumnHeader).First(Function(c) c.Text = "BASE_DESTINO").Index
             Assert.Equal(destino, lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "W95T").SubItems(col).Text)
+            Ctrl(f, "TTraspaso").Text = "W95T"
+            Base027.Clic(Base027.Ctl(f, "BEjecutar"))
+            Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            Assert.True("W95T" = SL.__DB.__A_Texto(e2.DimeValorCampo("SELECT CODIGO FROM TB_TRASPASOS")), String.Join(" / ", b.Dialogos.Vistos))
+            e2.Conexion.Close()
+            b.Empresa2(False)
         End Using
     End Sub
 
