@@ -227,6 +227,41 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' Pesaje por tipos: a piece weighed while the scale is unstable is refused; the next tap, with
+    ' the scale stable, reads it again and saves the piece at its weight.
+    <Fact>
+    Public Sub PesajePorTipos_TrasUnPesoInestableLaSiguientePiezaLeeLaBascula()
+        Using b As New Base027
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 7.25 I")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & Path.Combine(Path.GetTempPath(), "pt-tipos-" & Guid.NewGuid.ToString("N")) & """")
+            Try
+                b.Sql("DELETE FROM TB_ART_TIPOS WHERE Tipo='W96T'")
+                b.Sql("INSERT INTO TB_ART_TIPOS (Tipo, Descripcion) VALUES ('W96T', 'Paletas')")
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W96P'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_ARTICULO) VALUES ('W96P', 'Paleta', 'W96T')")
+                Dim f = PesajeProducto(b, "W96P")
+                DirectCast(Base027.Ctl(Base027.Ctl(f, "Visor1"), "TReintentos"), Control).Text = "1"
+                b.Dialogos.Acciones("XF_PesajePorTipos") = Sub(x)
+                                                               Dim tipo = CerradorDialogos.Todos(x).First(Function(c) c.Name.StartsWith("BTipo_") AndAlso c.Tag.ToString = "W96T")
+                                                               If Not DirectCast(tipo, DevExpress.XtraEditors.CheckButton).Checked Then Base027.Clic(tipo)
+                                                               Dim pieza = CerradorDialogos.Todos(x).First(Function(c) TypeOf c Is DevExpress.XtraEditors.SimpleButton AndAlso c.Tag IsNot Nothing AndAlso c.Tag.ToString = "W96P")
+                                                               Base027.Clic(pieza)
+                                                               bascula.StandardInput.WriteLine("S")
+                                                               Base027.Pausa(300)
+                                                               Base027.Clic(pieza)
+                                                               x.Close()
+                                                           End Sub
+                Base027.Llamar(f, "WPantalla_PesajePorTipos")
+                Assert.Single(b.Dialogos.Vistos.Where(Function(v) v.Contains("Peso inestable")))
+                Assert.True("7.25" = b.Valor("SELECT GROUP_CONCAT(CAST(Cantidad AS TEXT), '|') FROM ELEM_RECEPCION WHERE COD_ARTICULO='W96P'"), String.Join(" / ", b.Dialogos.Vistos))
+                f.Close()
+            Finally
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
     ' A weight the scale marks unstable shows the red bar and F9 refuses it, during the read and
     ' after it: no element and no label; once the weight is stable F8 / F9 save it.
     <Fact>

@@ -16,6 +16,8 @@ Namespace StrTrazabilidad
         Private _UltimoArticulo As String = ""
         ' The last scale read gave no weight (unstable, or no answer): no save until a weight is read or typed.
         Private _PesoNoLeido As Boolean
+        ' A scale read is going on (the visor pauses between its retries and the window takes keys).
+        Private _LeyendoPeso As Boolean
 
         Public Sub New(Operacion As TiposOperacion)
             InitializeComponent()
@@ -223,8 +225,8 @@ Namespace StrTrazabilidad
             If CoEstado.Visible AndAlso CoEstado.Text = "" Then
                 MsgBox("Indique el estado") : CoEstado.Focus() : Return False
             End If
-            ' A weighing with no weight yet (the visor is cleared after each save) takes the scale's reading first, unless a read is going on or gave none.
-            If Not _PesoNoLeido AndAlso Visor1.PesoBrutoVisor = 0 AndAlso _ST.Core.Utilidades.Basculas.NumBasculaActual > 0 Then ColocaPeso()
+            ' A weighing with no weight yet (the visor is cleared after each save) takes the scale's reading first, unless a read is going on.
+            If Not _LeyendoPeso AndAlso Visor1.PesoBrutoVisor = 0 AndAlso _ST.Core.Utilidades.Basculas.NumBasculaActual > 0 Then ColocaPeso()
             If _PesoNoLeido AndAlso Visor1.PesoBrutoVisor = 0 Then
                 MsgBox("Peso inestable o sin leer: vuelva a pesar") : Return False
             End If
@@ -234,8 +236,9 @@ Namespace StrTrazabilidad
         ''' <summary>Takes the scale's reading into the visor; False when it gave no weight (the visor's LeerPeso gives 0).</summary>
         Private Function ColocaPeso() As Boolean
             ' While the read lasts (the visor pauses between its retries and the window takes keys) there is no weight to save either.
-            _PesoNoLeido = True
+            _PesoNoLeido = True : _LeyendoPeso = True
             _PesoNoLeido = Visor1.LeerPeso(True) = 0
+            _LeyendoPeso = False
             Return Not _PesoNoLeido
         End Function
 
