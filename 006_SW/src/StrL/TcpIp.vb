@@ -158,7 +158,19 @@ End Class
 ''' </summary>
 Public Class AgenteEscucha
     Public Event TextoRecibido(texto As String)
-    Public Property Respuesta As String = ""
+    ''' <summary>The answer; set by the handler, it goes at once to the frame being handled.</summary>
+    Public Property Respuesta As String
+        Get
+            Return _respuesta
+        End Get
+        Set(value As String)
+            _respuesta = value
+            If _atendiendo IsNot Nothing Then _atendiendo.Set()
+        End Set
+    End Property
+    Private _respuesta As String = ""
+    ' The wait of the frame whose handler is running.
+    Private _atendiendo As Threading.ManualResetEventSlim
     Public Property Lista As WF.ListBox
     Public Property NoCerrarSocket As Boolean
     Public Property Archivo As String = ""
@@ -220,16 +232,19 @@ Public Class AgenteEscucha
                 End Try
                 If n <= 0 Then Exit Do
                 Dim texto = ClienteTcp.Codificacion.GetString(buf, 0, n)
-                ' The handler runs on the window's thread and may set Respuesta before it is sent.
+                ' The handler runs on the window's thread; the answer goes once it sets Respuesta or ends (it may show a box before it sets it).
                 Dim hecho As New Threading.ManualResetEventSlim
                 _contexto.Post(Sub(x)
+                                   Dim antes = _atendiendo
+                                   _atendiendo = hecho
                                    Try
                                        Recibido(texto)
                                    Finally
+                                       _atendiendo = antes
                                        hecho.Set()
                                    End Try
                                End Sub, Nothing)
-                hecho.Wait(_segundos * 1000)
+                hecho.Wait()
                 Dim r = Respuesta
                 If r <> "" AndAlso r.ToUpper <> "NULL" Then
                     Dim b = ClienteTcp.Codificacion.GetBytes(StrExtensiones.STR_ReemplazaCodigosAscii(r, "@<", ">"))
