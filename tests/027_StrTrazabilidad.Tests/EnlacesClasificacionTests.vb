@@ -171,4 +171,40 @@ Public Class EnlacesClasificacionTests
         End Using
     End Sub
 
+    ' With the scale's timer on (MatVClasifMsBascula), a carcass weighed in halves is saved with the
+    ' halves' summed gross and tare, and the next one, whole, with the scale's weight.
+    <Fact>
+    Public Sub TemporizadorDeBascula_MediasCanalesGrabanSuSuma_YLaEnteraElPesoDeLaBascula()
+        Using b As New Base027
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 148.6")
+            Try
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MatVClasifMsBascula'")
+                b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('MatVClasifMsBascula', '1000', '*', '*', '*')")
+                b.ST.Core.IniciarParametros = True
+                Dim id = Partida(b, 30, 50)
+                b.Dialogos.Acciones("FMatVClasificacion") =
+                    Sub(f)
+                        Dim c = Function(n As String) DirectCast(Base027.Ctl(f, n), Control)
+                        DirectCast(c("ChMediasCanales"), CheckBox).Checked = True
+                        c("TBruto1").Text = "150" : c("CoTara1").Text = "1"
+                        c("TBruto2").Text = "149" : c("CoTara2").Text = "2"
+                        For Each medias In {True, False}
+                            DirectCast(c("ChMediasCanales"), CheckBox).Checked = medias
+                            Base027.Pausa(1500)
+                            c("TClasificacion").Text = "R3"
+                            Base027.Clic(c("BGrabar"))
+                        Next
+                        f.Close()
+                    End Sub
+                StrTrazabilidad.StrT.Doc.MatV.Clasificacion.PantallaClasificacion(Nothing)
+                Assert.Equal("299.0|3.0;148.6", b.Valor("SELECT GROUP_CONCAT(PesoBruto || CASE Linea WHEN 1 THEN '|' || Tara ELSE '' END, ';') FROM (SELECT * FROM MV_PartidasLin WHERE Id=" & id & " ORDER BY Linea)"))
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='MatVClasifMsBascula'")
+                b.ST.Core.IniciarParametros = True
+                Base027.Parar(bascula)
+                Cerrar(b)
+            End Try
+        End Using
+    End Sub
+
 End Class

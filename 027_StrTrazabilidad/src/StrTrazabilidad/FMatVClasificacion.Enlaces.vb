@@ -79,8 +79,8 @@ Namespace StrTrazabilidad
             _ST.Core.Utilidades.Basculas.BasculaActual.LeerPeso(TPesoBruto, LPesoRecibido)
         End Sub
 
-        ''' <summary>Weighed in halves, the carcass's gross and tare are the sums of the halves'.</summary>
-        Private Sub LNeto1_TextChanged(sender As Object, e As EventArgs) Handles LNeto1.TextChanged, LNeto2.TextChanged
+        ''' <summary>Weighed in halves, the carcass's gross and tare are the sums of the halves', also over the scale's timer writing the gross.</summary>
+        Private Sub LNeto1_TextChanged(sender As Object, e As EventArgs) Handles LNeto1.TextChanged, LNeto2.TextChanged, TPesoBruto.TextChanged
             If Not ChMediasCanales.Checked Then Return
             TPesoBruto.Text = Format(TBruto1.Text.A_Double + TBruto2.Text.A_Double, _ST.Core.FormatoPeso)
             CoTara.Text = Format(CoTara1.Text.A_Double + CoTara2.Text.A_Double, _ST.Core.FormatoPeso)
