@@ -232,11 +232,13 @@ Public Class AgenteEscucha
                 End Try
                 If n <= 0 Then Exit Do
                 Dim texto = ClienteTcp.Codificacion.GetString(buf, 0, n)
-                ' The handler runs on the window's thread; the answer goes once it sets Respuesta or ends (it may show a box before it sets it).
-                Dim hecho As New Threading.ManualResetEventSlim
+                ' The handler runs on the window's thread: begun within the seconds, the answer goes once it sets Respuesta or ends (it may
+                ' show a box before it sets it); not begun (the window busy, e.g. its own client waiting for this answer), the one held goes.
+                Dim empezado As New Threading.ManualResetEventSlim, hecho As New Threading.ManualResetEventSlim
                 _contexto.Post(Sub(x)
                                    Dim antes = _atendiendo
                                    _atendiendo = hecho
+                                   empezado.Set()
                                    Try
                                        Recibido(texto)
                                    Finally
@@ -244,7 +246,7 @@ Public Class AgenteEscucha
                                        hecho.Set()
                                    End Try
                                End Sub, Nothing)
-                hecho.Wait()
+                If empezado.Wait(_segundos * 1000) Then hecho.Wait()
                 Dim r = Respuesta
                 If r <> "" AndAlso r.ToUpper <> "NULL" Then
                     Dim b = ClienteTcp.Codificacion.GetBytes(StrExtensiones.STR_ReemplazaCodigosAscii(r, "@<", ">"))
