@@ -12,7 +12,7 @@ Public Class PreciosSacrificioTests
             Dim t1 = CInt(b.Valor("SELECT IdTarifa FROM MV_Tarifas WHERE Tarifa='T1'"))
             Dim t2 = CInt(b.Valor("SELECT IdTarifa FROM MV_Tarifas WHERE Tarifa='T2'"))
             b.Sql("INSERT INTO MV_TarifasParametros (Parametro, Nombre, Valor) VALUES ('PBASE', 'Precio base', '4.257')")
-            b.Sql("INSERT INTO MV_TarifasPrecios (IdTarifa, ValidoDesde, PrecioEur, Formula, Formato) VALUES (" & t1 & ", '2026-01-01', 4, '#[PBASE]', '0.00'), (" & t2 & ", '2026-01-01', 3, '#[PBASE]', '0.00')")
+            b.Sql("INSERT INTO MV_TarifasPrecios (IdTarifa, ValidoDesde, PrecioEur, Formula, Formato) VALUES (" & t1 & ", '2026-01-01', 4, '#[PBASE]+0.35', '0.00'), (" & t2 & ", '2026-01-01', 3, '#[PBASE]', '0.00')")
             Dim n = -1
             b.Dialogos.Acciones("FrmMatVCalcularPrecios") = Sub(f)
                                                                 CType(Base.Ctl(f, "RaTarifa"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
@@ -22,8 +22,8 @@ Public Class PreciosSacrificioTests
                                                             End Sub
             Assert.True(b.Core.Empresa.MatV.Tarifas.Precios.RecalcularPreciosConParametros(), String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal(1, n)
-            ' The old price is closed, its successor opens at 4.26; the other tariff is untouched.
-            Assert.Equal(t1 & ":4:C," & t1 & ":4.26:A," & t2 & ":3:A", b.Valor("SELECT GROUP_CONCAT(IdTarifa || ':' || PrecioEur || ':' || CASE WHEN ValidoHasta IS NULL THEN 'A' ELSE 'C' END, ',') FROM (SELECT * FROM MV_TarifasPrecios ORDER BY IdTarifa, IdPrecio)"))
+            ' The old price is closed, its successor opens at 4.257+0.35 rounded; the other tariff is untouched.
+            Assert.Equal(t1 & ":4:C," & t1 & ":4.61:A," & t2 & ":3:A", b.Valor("SELECT GROUP_CONCAT(IdTarifa || ':' || PrecioEur || ':' || CASE WHEN ValidoHasta IS NULL THEN 'A' ELSE 'C' END, ',') FROM (SELECT * FROM MV_TarifasPrecios ORDER BY IdTarifa, IdPrecio)"))
         End Using
     End Sub
 

@@ -53,10 +53,14 @@ Public Module Extensiones
         Return valor.ToString
     End Function
 
+    ''' <summary>The number in the text; text that is no number but arithmetic ("4,1+0,35") gives its value.</summary>
     <Extension()>
     Public Function A_Decimal(texto As String) As Decimal
         Dim d As Decimal
-        LeerNumero(texto, d)
+        If Not LeerNumero(texto, d) AndAlso texto IsNot Nothing AndAlso Regex.IsMatch(texto, "^[\d\s.,+\-*/()]+$") Then
+            Dim v As Object = SL.Datos.Evaluar(texto)
+            If IsNumeric(v) Then d = CDec(v)
+        End If
         Return d
     End Function
 
