@@ -167,4 +167,28 @@ Public Class FichaElementoTests
         End Using
     End Sub
 
+    ' Seleccion › Pegar valores de campos pegando desde Excel on both elements selected: the key
+    ' field, the fields, then two rows copied from a spreadsheet (tab between cells).
+    <Fact>
+    Public Sub PegarDesdeExcel_CadaFilaActualizaSuElemento()
+        Using b As New Base027
+            Datos(b)
+            b.Dialogos.Acciones("FElementosLista") = Sub(l)
+                                                         Base027.Llamar(l, "FElementosLista_Activated", l, EventArgs.Empty)
+                                                         Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+                                                         Dim v = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                         v.ClearSelection()
+                                                         For Each i In Enumerable.Range(0, v.RowCount).Where(Function(r) {IdOrigen, IdElem}.Contains(v.GetDataRow(r)("ID").ToString))
+                                                             v.SelectRow(i)
+                                                         Next
+                                                         Responder(b, "COD_CORTO", "CROTAL,PAIS_ORIGEN", "9331" & vbTab & "ES 01" & vbTab & "ES" & vbLf & "9332" & vbTab & "FR 02" & vbTab & "FR" & vbLf)
+                                                         Base027.Clic(Base027.Ctl(l, "PegarValoresDeCamposPegandoDesdeExcelToolStripMenuItem"))
+                                                         l.Close()
+                                                     End Sub
+            StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, StrTrazabilidad.FElementosLista.tiposRegistros.Todos)
+            Assert.Contains(b.Dialogos.Vistos, Function(v) v.EndsWith(" 2 registros afectados"))
+            Assert.Equal("ES 01|ES,FR 02|FR", b.Valor("SELECT GROUP_CONCAT(CROTAL || '|' || PAIS_ORIGEN) FROM (SELECT * FROM ELEM_RECEPCION WHERE ID IN ('" & IdOrigen & "','" & IdElem & "') ORDER BY ID)"))
+        End Using
+    End Sub
+
 End Class

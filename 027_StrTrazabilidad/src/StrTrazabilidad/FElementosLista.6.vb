@@ -203,7 +203,7 @@ Partial Public Class FElementosLista
                                                             While Campos <> ""
                                                                 If coma Then sql += ","
                                                                 Dim camp As String = SL.Datos.VCad(Campos, ",")
-                                                                Valores = "'" & SL.Datos.VCad(Vr).Replace("'", "''") & "'"
+                                                                Valores = "'" & SL.Datos.VCad(Vr, vbTab).Replace("'", "''") & "'"
                                                                 ' A blank cell writes NULL, not an empty string.
                                                                 If Valores = "''" Then Valores = "NULL"
                                                                 sql += NombreColumna(camp) + "=" + Valores

@@ -28,9 +28,10 @@ Friend Class XF_Inputbox
         End Set
     End Property
 
+    ''' <summary>The answer; its lines end in CR LF, as the caller splits them (Mono's text box gives LF alone).</summary>
     Public Property Respuesta As String
         Get
-            Return TRespuesta.Text
+            Return TRespuesta.Text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
         End Get
         Set(value As String)
             TRespuesta.Text = value
