@@ -94,7 +94,8 @@ GO
 CREATE TABLE CARTERA (IDCARTERA int NOT NULL PRIMARY KEY, PROCEDE varchar(2) NOT NULL, PROCEDEID int NOT NULL,
     COBPAG char(1) NOT NULL, CODTERCERO varchar(10) NULL, FECHA datetime NULL, IMPORTE decimal(18,2) NULL,
     DOCPAG varchar(10) NULL, CODBAN varchar(10) NULL, RECIBIR char(1) NOT NULL DEFAULT 'F', RECIBIDO char(1) NOT NULL DEFAULT 'F',
-    PAGADO char(1) NOT NULL DEFAULT 'F', FECHAPAGO datetime NULL, CENTROCOSTE varchar(10) NULL, PADREREME int NULL, PADREAGRU int NULL)
+    PAGADO char(1) NOT NULL DEFAULT 'F', FECHAPAGO datetime NULL, CENTROCOSTE varchar(10) NULL, PADREREME int NULL, PADREAGRU int NULL,
+    SERIE varchar(10) NULL, NUMDOC int NULL, REFERENCIA varchar(50) NULL, FECHAFACTURA datetime NULL)
 GO
 -- The suppliers' payment remittances, their effects (the portfolio's effects to pay, in a
 -- remittance by PADREREME) and the contacts of a supplier's organisation (IDORG) with their post.

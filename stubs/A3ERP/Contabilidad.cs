@@ -64,8 +64,9 @@ namespace a3ERPActiveX
                 r["CODTERCERO"], r["FECHA"], r["IMPORTE"], r["PAGADO"].ToString() == "T" ? "Pagado" : "Pendiente")).Show();
         }
 
-        /// <summary>A new entry to collect (C) or pay (P) of the third party, due on fecha; its id.</summary>
-        public long Nuevo(string cobPag, string tercero, DateTime fecha, double importe, string docPag, string codBan)
+        /// <summary>A new entry to collect (C) or pay (P) of the third party, due on fecha, with its invoice's series, number, reference and date when given; its id.</summary>
+        public long Nuevo(string cobPag, string tercero, DateTime fecha, double importe, string docPag, string codBan,
+                          string serie = null, string numDoc = null, string referencia = null, object fechaFactura = null)
         {
             if (cobPag != "C" && cobPag != "P") throw new COMException("Cobro o pago: C o P, no " + cobPag);
             using (var c = A3.AbrirEmpresa())
@@ -75,6 +76,8 @@ namespace a3ERPActiveX
                 if (Convert.ToInt32(A3.Valor(c, tr, "SELECT COUNT(*) FROM " + maestro + "=@p0", tercero)) == 0)
                     throw new COMException((cobPag == "P" ? "El proveedor " : "El cliente ") + tercero + " no existe");
                 var id = Insertar(c, tr, "EF", cobPag, tercero, fecha, importe, docPag, codBan);
+                using (var cmd = A3.Comando(c, tr, "UPDATE CARTERA SET SERIE=@p0, NUMDOC=@p1, REFERENCIA=@p2, FECHAFACTURA=@p3 WHERE IDCARTERA=@p4", serie, numDoc, referencia, fechaFactura, id))
+                    cmd.ExecuteNonQuery();
                 tr.Commit();
                 return id;
             }

@@ -305,6 +305,8 @@ Public Class DepositoTests
             Dim a3 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=A3EMP1", "A3EMP1")
             Assert.True(a3.Conectar())
             Assert.Equal("2", SL.__DB.__A_Texto(a3.DimeValorCampo("SELECT COUNT(*) FROM CARTERA WHERE COBPAG='C' AND CODTERCERO='C4'")))
+            ' Each effect holds its line's series, number, reference and invoice date.
+            Assert.Equal("D 1 F1 2026-12-15,D 2 F2 2026-12-15", SL.__DB.__A_Texto(a3.DimeValorCampo("SELECT GROUP_CONCAT(SERIE || ' ' || NUMDOC || ' ' || REFERENCIA || ' ' || SUBSTR(FECHAFACTURA, 1, 10)) FROM CARTERA WHERE CODTERCERO='C4'")))
             ' A3ERP › Cartera: both pending effects, grouped into one of 150.
             b.Dialogos.Acciones("FormStrCartera") = Sub(f)
                                                         Dim gr = DirectCast(Base027.Ctl(f, "Gr"), DataGridView)

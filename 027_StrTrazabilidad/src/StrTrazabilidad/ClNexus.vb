@@ -211,15 +211,15 @@ Namespace StrTrazabilidad
 
         ''' <summary>
         ''' A portfolio entry of an invoice: to pay (esCompra) or to collect, of the third party, due
-        ''' on fechaVencimiento with the amount, document of payment and bank. Its id, 0 when A3
-        ''' refuses it.
+        ''' on fechaVencimiento with the amount, document of payment and bank, and the invoice's series,
+        ''' number, reference and date. Its id, 0 when A3 refuses it.
         ''' </summary>
         Public Overloads Function CarteraNuevo(fechaFactura As String, codTercero As String, codMoneda As String, serie As String, numero As String, esCompra As Boolean,
                                                docPago As String, referencia As String, fechaVencimiento As String, importe As Double, tipoContable As String,
                                                idFactura As Long, codBanco As String) As Decimal
             Try
                 Dim c As Object = CreateObject("a3ERPActiveX.Cartera")
-                Return c.Nuevo(If(esCompra, "P", "C"), codTercero, CDate(fechaVencimiento), importe, docPago, codBanco)
+                Return c.Nuevo(If(esCompra, "P", "C"), codTercero, CDate(fechaVencimiento), importe, docPago, codBanco, serie, numero, referencia, CDate(fechaFactura))
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "Cartera " & codTercero & " " & importe)
                 Return 0
