@@ -58,6 +58,7 @@ namespace SqlServerStandIn
                 foreach (var st in StatementsOf(Tokenize(batch)))
                 {
                     Trim(st);
+                    if (st.Count > 1 && st[0].Kind == K.Word && st[1].Kind == K.Op && st[1].Text == ":") { st.RemoveRange(0, 2); Trim(st); } // a label
                     if (st.Count == 0) continue;
                     var text = Text(st);
                     try { outp.AddRange(Statement(st)); }
@@ -122,6 +123,7 @@ namespace SqlServerStandIn
                 }
                 else if (char.IsLetter(c) || c == '_' || c == '#')
                 {
+                    if (cur.Count > 0 && cur[cur.Count - 1].Kind == K.Num) cur.Add(new N(K.Ws, " ")); // 501ORDER: a number, then a word
                     while (j < s.Length && (char.IsLetterOrDigit(s[j]) || s[j] == '_' || s[j] == '$' || s[j] == '#' || s[j] == '@')) j++;
                     cur.Add(new N(K.Word, s.Substring(i, j - i)));
                 }
@@ -254,6 +256,7 @@ namespace SqlServerStandIn
                     var bd = N.Bare(st[Next(st, d)].Text);
                     if (!bd.Equals(_c.Database, StringComparison.OrdinalIgnoreCase) && !_attach.Contains(bd)) _attach.Add(bd);
                     _ddl = true;
+                    System.IO.File.Delete(st[disk].Text.Substring(1, st[disk].Text.Length - 2).Replace("''", "'")); // written anew, as SQLite writes into no existing file
                     return new[] { "VACUUM " + (bd.Equals(_c.Database, StringComparison.OrdinalIgnoreCase) ? "main" : "[" + bd + "]") + " INTO " + st[disk] };
                 case "BEGIN": case "COMMIT": case "ROLLBACK":
                     if (Next(st, 0) >= 0 && !st[Next(st, 0)].Is("TRAN") && !st[Next(st, 0)].Is("TRANSACTION")) throw NS(first + " block");
@@ -555,6 +558,8 @@ namespace SqlServerStandIn
                     return Raw("TSQL_DATETIME(" + e + "," + st + "," + only + ")", 'D');
                 case "VARCHAR": case "NVARCHAR": case "CHAR": case "NCHAR": case "TEXT": case "NTEXT": case "SYSNAME": case "UNIQUEIDENTIFIER":
                     var s = "TSQL_STR(" + e + "," + st + ")";
+                    var dec = expr.Count == 1 && expr[0].Kind == K.Raw ? Regex.Match(e, @"^ROUND\(CAST\(.* AS REAL\),(\d+)\)$") : Match.Empty; // a decimal's text shows its scale's places
+                    if (dec.Success) s = "(CASE WHEN " + e + " IS NOT NULL THEN printf('%." + dec.Groups[1].Value + "f'," + e + ") END)";
                     if (len != null && int.TryParse(Text(len.Items), out var n)) s = "substr(" + s + ",1," + n + ")";
                     return Raw(s, 'T');
                 case "INT": case "INTEGER": case "BIGINT": case "SMALLINT": case "TINYINT":

@@ -1,6 +1,6 @@
 Imports DevExpress.XtraGrid.Views.Grid
 
-' The lots list's Selección › Exportar; the romaneo's Selección ›
+' The lots list's Selección › Exportar and import from Galroria; the romaneo's Selección ›
 ' Exportar, Comprobar pesos and Borrar (Actual and Selección); the animal's card's age in days.
 Public Class BotonesMatanza5Tests
 
@@ -68,6 +68,36 @@ Public Class BotonesMatanza5Tests
             Dim texto = If(IO.File.Exists(archivo), IO.File.ReadAllText(archivo).Trim, "(sin archivo)")
             IO.File.Delete(archivo)
             Assert.True(texto = "GUIA-W39B", texto & " // " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' Lots list: Importar partidas de matanza › Galroria, the two tags of a Galroria lot pasted and
+    ' the farmer given, makes a lot of the company with its two animals.
+    <Fact>
+    Public Sub Partidas_ImportarDeGalroria()
+        Using b As New Base027
+            Lote(b, "W39G")
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='G39'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo) VALUES ('G39', 'Ganaderos', 'P')")
+            b.Sql("UPDATE TB_TERCEROS SET COD_TIPO_P='G39' WHERE COD_TERCERO='W39G'")
+            b.Sql("INSERT INTO TB_CONTADORES (TIPO, EMPRESA, DELEGACION, EJERCICIO, SERIE, NUMERO) SELECT 'MP', 'EMP1', '01', '" & Today.Year & "', 'MP', 0 WHERE NOT EXISTS (SELECT 1 FROM TB_CONTADORES WHERE TIPO='MP' AND SERIE='MP')")
+            IO.File.Delete(IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), "Galroria.db"))
+            Dim g As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Galroria", "Galroria")
+            g.EjecutarSql("CREATE TABLE MV_Partidas (Id int, Guia varchar(20), Fecha datetime, Explotacion varchar(20), EsMaquila bit, FechaExportacion datetime)", False)
+            g.EjecutarSql("CREATE TABLE MV_PartidasLin (Id int, Linea int, Crotal varchar(15), MarcaPelo varchar(10), CodArticulo varchar(12), CodTerceroUltimaExpl varchar(12))", False)
+            g.EjecutarSql("INSERT INTO MV_Partidas VALUES (501, 'GUIA-G', '2026-03-02', 'ES01', 0, NULL)", False)
+            g.EjecutarSql("INSERT INTO MV_PartidasLin VALUES (501, 1, 'ES390000091', 'A-MERCA', 'X', 'W39G'), (501, 2, 'ES390000092', 'A-MERCA', 'X', 'W39G')", False)
+            g.Conexion.Close()
+            Parametros(b, {"CnxGalroria", "server=(local);database=Galroria"})
+            b.Dialogos.Acciones("FMatVPartidas") =
+                Sub(lista)
+                    Responder(b, "ES390000091" & vbLf & "ES390000092", "W39G")
+                    Base027.Clic(Base027.Ctl(lista, "GalroriaMenuItem"))
+                    lista.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
+            Parametros(b, {"CnxGalroria", Nothing})
+            Assert.True("2" = b.Valor("SELECT COUNT(*) FROM MV_PartidasLin WHERE Id=(SELECT MAX(Id) FROM MV_Partidas WHERE IdMatOrigen=501)"), String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 

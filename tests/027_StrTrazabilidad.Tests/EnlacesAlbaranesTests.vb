@@ -113,7 +113,7 @@ Public Class EnlacesAlbaranesTests
         Using b As New Base027
             Dim cod As String = ""
             Dim l = ListaConAlbaran(b, cod)
-            b.Sql("UPDATE " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " SET EDI_ORDER='ORD-77' WHERE COD_PEDIDO='" & cod & "'")
+            b.Sql("UPDATE " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " SET EDI_ORDER='ORD-77', FECHA_CIERRE='2026-03-02', BASE_EUR=70, TOTAL_KGS=14 WHERE COD_PEDIDO='" & cod & "'")
             b.Sql("INSERT INTO TB_PALET_EAN (COD_PEDIDO, SSCC, N_CAJAS) VALUES ('" & cod & "', '384000000000000024', 12)")
             b.Sql("INSERT INTO TB_PALET_EAN_LIN (COD_PEDIDO, SSCC, LINEA) VALUES ('" & cod & "', '384000000000000024', 1)")
             Assert.Equal("Datos EDI del pedido y albarán " & cod & "|1|ORD-77", Listado(l, "ActualEdiDatosPedAlbVMenuItem", "EDI_ORDER"))
@@ -124,6 +124,9 @@ Public Class EnlacesAlbaranesTests
             gv.ClearSelection() : gv.SelectRow(0)
             Dim grafico = DirectCast(Base027.Ctl(l, "_graficoTraza"), StrTrazabilidad.__GraficoTrazabilidadDocs)
             Assert.True(grafico IsNot Nothing AndAlso grafico.IdDoc = cod, String.Join(" / ", b.Dialogos.Vistos))
+            ' The pointer over the graph: the note's globe shows its date and party, its amount and kilos.
+            GetType(Control).GetMethod("OnMouseEnter", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grafico.PictBox, {EventArgs.Empty})
+            Assert.Equal("02/03/2026 Cliente DESADV" & vbLf & "70.00€  14.00kg", CStr(Base027.Ctl(Base027.Ctl(grafico, "_globoCentral"), "InfoDoc")))
             ' Selección › Exportar › Copiar las líneas: titles, then the line, by tabs.
             Clipboard.Clear()
             Base027.Clic(Base027.Ctl(l, "SeleccionCopiarLineasExcelMenuItem"))

@@ -123,21 +123,26 @@ Public Class MenuPrincipal2Tests
         End Using
     End Sub
 
-    ' Conexión › Copia de seguridad, to a file of the data folder: the copy is made, and opened as
-    ' a database it holds the company's rows.
+    ' Conexión › Copia de seguridad, twice to a file of the data folder: both copies are made, and
+    ' opened as a database the file holds the company's rows, the article added in between too.
     <Fact>
     Public Sub CopiaDeSeguridad_AbreComoLaEmpresa()
         Using b As New Base027
             Dim copia = IO.Path.Combine(SqlServerStandIn.StandInConnection.DataFolder(), "CopiaW89.db")
             IO.File.Delete(copia)
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W89C'")
             Dim m = b.Mostrar(New LorvaRa.FMain)
             b.Dialogos.Acciones("Form") = Sub(w) Responder(w, copia)
             Base027.Clic(Base027.Ctl(m, "BackUpDatabaseMenuItem"))
-            Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("Copia finalizada"))
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W89C', 'Copia')")
+            b.Dialogos.Acciones("Form") = Sub(w) Responder(w, copia)
+            Base027.Clic(Base027.Ctl(m, "BackUpDatabaseMenuItem"))
+            Assert.True(2 = b.Dialogos.Vistos.Where(Function(x) x.Contains("Copia finalizada")).Count, String.Join(" / ", b.Dialogos.Vistos))
             Dim c As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=CopiaW89", "CopiaW89")
             Dim empresa = "SELECT GROUP_CONCAT(Puesto) FROM (SELECT Puesto FROM TB_BASCULAS ORDER BY Puesto, Bascula)"
             Assert.NotEqual("", b.Valor(empresa))
             Assert.Equal(b.Valor(empresa), SL.__DB.__A_Texto(c.DimeValorCampo(empresa)))
+            Assert.Equal("Copia", SL.__DB.__A_Texto(c.DimeValorCampo("SELECT Nombre FROM ARTICULOS WHERE Cod_Articulo='W89C'")))
             c.Conexion.Close()
         End Using
     End Sub
