@@ -54,7 +54,10 @@ Public Class TrabajosTests
             Dim f = b.Fichajes.Jornadas.WinForm_Maestro(Nothing, "")
             f.Show()
             b.Intervalo(d, d)
-            b.Responder(Of TBF_OpcionesMultiples)(Sub(o) Base.Pulsar(o, "Aceptar"))
+            b.Responder(Of TBF_OpcionesMultiples)(Sub(o)
+                                                     Application.DoEvents() ' painted, its bar at the right
+                                                     Base.Pulsar(o, "Aceptar")
+                                                 End Sub)
             b.Aceptar()
             Base.Pulsar(f, "Procesar marcajes")
             Assert.Equal({"Procesos realizados correctamente"}, b.Mensajes)

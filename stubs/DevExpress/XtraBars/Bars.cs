@@ -603,10 +603,10 @@ namespace DevExpress.XtraBars
             bar.Strip = strip;
             var dock = bar == statusBar ? BarDockStyle.Bottom : bar.DockStyle;
             Control host = bar.StandaloneBarDockControl ?? (Control)DockControls.List2.Cast<BarDockControl>().FirstOrDefault(d => d.DockStyle == dock && !(d is StandaloneBarDockControl));
-            if (old != null && old.Parent != null) { var p = old.Parent; int i = p.Controls.GetChildIndex(old); p.Controls.Add(strip); p.Controls.SetChildIndex(strip, i); p.Controls.Remove(old); old.Dispose(); return; }
+            if (dock == BarDockStyle.Left || dock == BarDockStyle.Right) strip.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow;
+            if (old != null && old.Parent != null) { var p = old.Parent; strip.Dock = old.Dock; int i = p.Controls.GetChildIndex(old); p.Controls.Add(strip); p.Controls.SetChildIndex(strip, i); p.Controls.Remove(old); old.Dispose(); return; }
             if (host == null) { host = form; strip.Dock = dock == BarDockStyle.Bottom ? System.Windows.Forms.DockStyle.Bottom : System.Windows.Forms.DockStyle.Top; }
             else strip.Dock = dock == BarDockStyle.Left || dock == BarDockStyle.Right ? System.Windows.Forms.DockStyle.Left : System.Windows.Forms.DockStyle.Top;
-            if (dock == BarDockStyle.Left || dock == BarDockStyle.Right) strip.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow;
             host.Controls.Add(strip);
             if (host is BarDockControl) strip.SendToBack();
             if (bar == mainMenu && form is Form f && f.MainMenuStrip == null) f.MainMenuStrip = (MenuStrip)strip;
