@@ -138,8 +138,9 @@ Public Class ExternosTests
 
     ' Casación de albaranes (STR): receipt advices of notes A-1 (order P-1, 10 kg of CAS1, two
     ' observations) and A-2 imported by its button, both pending with their observations joined;
-    ' the automatic match pairs A-1 with the closed note A-1 of the same order and quantity, so only
-    ' A-2 stays pending and the match is recorded.
+    ' the automatic match, with the list scrolled to its last column, pairs A-1 with the closed note
+    ' A-1 of the same order and quantity, so only A-2 stays pending (refilled without a fault) and
+    ' the match is recorded.
     <Fact>
     Public Sub Casacion_AutomaticaCasaElRecadvConSuAlbaran()
         Using b As New Base027
@@ -164,7 +165,10 @@ Public Class ExternosTests
             Dim edi = DirectCast(Base027.Ctl(c, "_gridCabEdi"), DorraLor.XtraGridManager).GridV
             Dim pendientes = Function() Enumerable.Range(0, edi.RowCount).Select(Function(i) edi.GetDataRow(i)("NumAlbaran") & ":" & edi.GetDataRow(i)("Observaciones").ToString).ToArray
             Assert.Equal({"A-1:Palet 1 con film roto / revisado &amp; conforme / ", "A-2:"}, pendientes())
+            Dim g = DirectCast(edi.GridControl, DevExpress.XtraGrid.GridControl).Controls.OfType(Of DataGridView).First
+            GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {New KeyEventArgs(Keys.End)}) ' scrolled to Observaciones
             Base027.Clic(Base027.Ctl(c, "BCasacionAutomatica"))
+            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("Exception"))
             Assert.Equal({"A-2:"}, pendientes())
             Assert.Equal(b.Valor("SELECT IdCasacion FROM EDI_Casacion"), b.Valor("SELECT IdCasacion FROM EDI_RecAdvCab WHERE NumAlbaran='A-1'"))
             Assert.Equal("-7", b.Valor("SELECT IdCasacion FROM TB_PEDIDOS WHERE COD_PEDIDO='CAS1'"))

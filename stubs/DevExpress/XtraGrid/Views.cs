@@ -225,6 +225,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 if (Columns.Count == 0 && bindTo != null && OptionsBehavior.AutoPopulateColumns) PopulateFrom(bindTo);
                 Source = bindTo == null ? null : new BindingSource { DataSource = bindTo };
                 unbound.Clear();
+                gc.Grid.DataSource = null; // the columns are made with the old rows gone
                 BuildGridColumns();
                 ApplyFilterAndSort();
                 gc.Grid.DataSource = Source;
