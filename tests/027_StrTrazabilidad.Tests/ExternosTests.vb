@@ -160,8 +160,9 @@ Public Class ExternosTests
         Return c
     End Function
 
-    ' Both receipts pending with their observations joined; the automatic match pairs A-1 with the
-    ' note of the same order and the same 12,5 kg (no tolerance set), so only A-2 stays pending and
+    ' Both receipts pending with their observations joined; the automatic match, with the list
+    ' scrolled to its last column, pairs A-1 with the note of the same order and the same 12,5 kg (no
+    ' tolerance set), so only A-2 stays pending (refilled without a fault) and
     ' the match is recorded.
     <Fact>
     Public Sub Casacion_AutomaticaCasaElRecadvConSuAlbaran()
@@ -170,7 +171,10 @@ Public Class ExternosTests
             Dim edi = DirectCast(Base027.Ctl(c, "_gridCabEdi"), DorraLor.XtraGridManager).GridV
             Dim pendientes = Function() Enumerable.Range(0, edi.RowCount).Select(Function(i) edi.GetDataRow(i)("NumAlbaran") & ":" & edi.GetDataRow(i)("Observaciones").ToString).ToArray
             Assert.Equal({"A-1:Palet 1 con film roto / revisado &amp; conforme / ", "A-2:"}, pendientes())
+            Dim g = DirectCast(edi.GridControl, DevExpress.XtraGrid.GridControl).Controls.OfType(Of DataGridView).First
+            GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {New KeyEventArgs(Keys.End)}) ' scrolled to Observaciones
             Base027.Clic(Base027.Ctl(c, "BCasacionAutomatica"))
+            Assert.DoesNotContain(b.Dialogos.Vistos, Function(v) v.Contains("Exception"))
             Assert.Equal({"A-2:"}, pendientes())
             Assert.Equal(b.Valor("SELECT IdCasacion FROM EDI_Casacion"), b.Valor("SELECT IdCasacion FROM EDI_RecAdvCab WHERE NumAlbaran='A-1'"))
             Assert.Equal("-7", b.Valor("SELECT IdCasacion FROM TB_PEDIDOS WHERE COD_PEDIDO='CAS1'"))
