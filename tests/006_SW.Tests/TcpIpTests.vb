@@ -26,26 +26,6 @@ Public Class TcpIpTests
         End Try
     End Sub
 
-    ' The line controller's repeat: the window's handler shows a box for longer than the agent's
-    ' seconds before it sets its answer; the controller gets that answer, not the one held before.
-    <Fact>
-    Public Sub LaRespuestaEsLaQueFijaElManejadorTrasSuCuadro()
-        Dim agente As New AgenteEscucha
-        AddHandler agente.TextoRecibido, Sub(t)
-                                             Threading.Thread.Sleep(1500)
-                                             agente.Respuesta = "@<2>ORP@<3>"
-                                         End Sub
-        Dim m As String = ""
-        Assert.True(agente.IniciarEscucha("127.0.0.1", 0, "", "@<2>ER3@<3>", 1, m), m)
-        Try
-            Dim respuesta As String = "", ini As String = "", fin As String = ""
-            Assert.True(ClienteTcp.sh_EnviarDatos("STR", "127.0.0.1", agente.Puerto, "@<2>RP@<3>", 5, "@<", ">", respuesta, ini, fin))
-            Assert.Equal(ChrW(2) & "ORP" & ChrW(3), respuesta)
-        Finally
-            agente.DetenerEscucha()
-        End Try
-    End Sub
-
     <Fact>
     Public Sub SinServidorNoHayRespuesta()
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)

@@ -157,48 +157,96 @@ Public Class MatanzaPorcinoTests
         End Using
     End Sub
 
-    ' Matanza › Porcino › Clasificación: a carcass of the planned lot weighed on the scale gets
-    ' its stock element under the carcass's ID, and the slaughter row that ID as ID_COMPRA.
+    ' Supplier GP71, article CER01 and label PG71, the day's planned lot LP71 of 3 on line 1, and
+    ' the configuration's parameters given as name=value.
+    Private Shared Sub Linea(b As Base027, ParamArray parametros() As String)
+        b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='GP71'")
+        b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('GP71', 'Granja 71', 'A')")
+        b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='CER01'")
+        b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('CER01', 'Canal cerdo', 0)")
+        b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='PG71'")
+        b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PRINCIPAL) VALUES ('PG71', 'Canal', '^XA^FD{Id}^FS^XZ', 1)")
+        b.Sql("DELETE FROM TB_MATANZA_PLANIF")
+        b.Sql("INSERT INTO TB_MATANZA_PLANIF (PROVEEDOR, FECHA, LINEA, N_UDS, partida) VALUES ('GP71', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & ", 1, 3, 'LP71')")
+        b.Sql("DELETE FROM " & b.ST.Core.Empresa.MatP.TablaMatanza & " WHERE COD_TERCERO='GP71'")
+        For Each p In parametros.Append("ArticulosMatanza=CER01").Select(Function(x) x.Split("="c))
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='" & p(0) & "'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('" & p(0) & "', '" & p(1) & "', '*', '*', '*')")
+        Next
+        b.ST.Core.IniciarParametros = True
+    End Sub
+
+    ' Matanza › Porcino › Clasificación, its window with label PG71 and the first scale picked, and
+    ' the user's steps in it (on the window's thread); the label printer and scale stand in for the line.
+    Private Shared Sub Clasificacion(b As Base027, pasos As Action(Of Form))
+        Dim bascula = Base027.StandIn("BasculaTcp", "5031 92.8")
+        Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & Path.Combine(Path.GetTempPath(), "matp-" & Guid.NewGuid.ToString("N")) & """")
+        Try
+            Dim m = Principal(b)
+            b.Dialogos.Acciones("FMatanzaPorcinoPesaje") = Sub(w)
+                                                               Dim etiqueta = DirectCast(Base027.Ctl(w, "CoEtiqueta"), ComboBox)
+                                                               etiqueta.SelectedItem = etiqueta.Items.Cast(Of Object).First(Function(i) i.ToString.StartsWith("PG71"))
+                                                               DirectCast(Base027.Ctl(w, "CoBasculas"), ComboBox).SelectedIndex = 0
+                                                               pasos(w)
+                                                               w.Close()
+                                                           End Sub
+            Base027.Clic(Base027.Ctl(m, "MatPClasificacionMenuItem"))
+        Finally
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='ArticulosMatanza' OR Parametro LIKE 'MatanzaPlc%'")
+            b.ST.Core.IniciarParametros = True
+            b.ST.Modulos.CambiarActivacion("Matanza_Porcino", False, "CLAVE_ACTIVACION")
+            Base027.Parar(bascula)
+            Base027.Parar(etiquetadora)
+        End Try
+    End Sub
+
+    ' Clasificación: a carcass of the planned lot weighed on the scale gets its stock element
+    ' under the carcass's ID, and the slaughter row that ID as ID_COMPRA.
     <Fact>
     Public Sub Clasificacion_CanalPesadaPasaAlStock()
         Using b As New Base027
-            Dim bascula = Base027.StandIn("BasculaTcp", "5031 92.8")
-            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & Path.Combine(Path.GetTempPath(), "matp-" & Guid.NewGuid.ToString("N")) & """")
-            Dim tabla = b.ST.Core.Empresa.MatP.TablaMatanza
-            Try
-                b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='GP71'")
-                b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('GP71', 'Granja 71', 'A')")
-                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='CER01'")
-                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('CER01', 'Canal cerdo', 0)")
-                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='PG71'")
-                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PRINCIPAL) VALUES ('PG71', 'Canal', '^XA^FD{Id}^FS^XZ', 1)")
-                b.Sql("DELETE FROM TB_MATANZA_PLANIF")
-                b.Sql("INSERT INTO TB_MATANZA_PLANIF (PROVEEDOR, FECHA, LINEA, N_UDS, partida) VALUES ('GP71', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & ", 1, 3, 'LP71')")
-                b.Sql("DELETE FROM " & tabla & " WHERE COD_TERCERO='GP71'")
-                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='ArticulosMatanza'")
-                b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('ArticulosMatanza', 'CER01', '*', '*', '*')")
-                b.ST.Core.IniciarParametros = True
-                Dim m = Principal(b)
-                b.Dialogos.Acciones("FMatanzaPorcinoPesaje") = Sub(w)
-                                                                   Dim etiqueta = DirectCast(Base027.Ctl(w, "CoEtiqueta"), ComboBox)
-                                                                   etiqueta.SelectedItem = etiqueta.Items.Cast(Of Object).First(Function(i) i.ToString.StartsWith("PG71"))
-                                                                   DirectCast(Base027.Ctl(w, "CoBasculas"), ComboBox).SelectedIndex = 0
-                                                                   Base027.Clic(Base027.Ctl(w, "BClasificacion"))
-                                                                   w.Close()
-                                                               End Sub
-                Base027.Clic(Base027.Ctl(m, "MatPClasificacionMenuItem"))
-                Dim canal = b.Valor("SELECT ID || '|' || COALESCE(ID_COMPRA,'') || '|' || BRUTO FROM " & tabla & " WHERE COD_TERCERO='GP71'")
-                Dim id = canal.Split("|"c)(0)
-                Assert.True(canal = id & "|" & id & "|92.8", canal & " / " & String.Join(" / ", b.Dialogos.Vistos))
-                Dim elemento = b.Valor("SELECT COD_ARTICULO || '|' || PROVEEDOR FROM ELEM_RECEPCION WHERE ID='" & id & "'")
-                Assert.True(elemento = "CER01|GP71", elemento & " / " & String.Join(" / ", b.Dialogos.Vistos))
-            Finally
-                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='ArticulosMatanza'")
-                b.ST.Core.IniciarParametros = True
-                b.ST.Modulos.CambiarActivacion("Matanza_Porcino", False, "CLAVE_ACTIVACION")
-                Base027.Parar(bascula)
-                Base027.Parar(etiquetadora)
-            End Try
+            Linea(b)
+            Clasificacion(b, Sub(w) Base027.Clic(Base027.Ctl(w, "BClasificacion")))
+            Dim canal = b.Valor("SELECT ID || '|' || COALESCE(ID_COMPRA,'') || '|' || BRUTO FROM " & b.ST.Core.Empresa.MatP.TablaMatanza & " WHERE COD_TERCERO='GP71'")
+            Dim id = canal.Split("|"c)(0)
+            Assert.True(canal = id & "|" & id & "|92.8", canal & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Dim elemento = b.Valor("SELECT COD_ARTICULO || '|' || PROVEEDOR FROM ELEM_RECEPCION WHERE ID='" & id & "'")
+            Assert.True(elemento = "CER01|GP71", elemento & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' Clasificación listening to the line's controller: a carcass's weight and class is answered
+    ' OK, a bad frame ER, and the repeat RP, whose reprint shows its box for longer than the
+    ' listener's 5 seconds, ORP once the box is answered.
+    <Fact>
+    Public Sub Clasificacion_RepeticionDelAutomataRecibeORP()
+        Using b As New Base027
+            Linea(b, "MatanzaPlc=1", "MatanzaPlcIp=127.0.0.1", "MatanzaPlcPuerto=5032", "MatanzaPlcCharIni=@<2>", "MatanzaPlcCharFin=@<3>", "MatanzaPlcArticulo=CER01")
+            ' The weighed carcass's box closed at once; the reprint's answered after 6 seconds.
+            b.Dialogos.Acciones("FrmOk") = Sub(w)
+                                               b.Dialogos.Acciones("FrmOk") = Sub(w2)
+                                                                                  Base027.Pausa(6000)
+                                                                                  w2.Close()
+                                                                              End Sub
+                                               w.Close()
+                                           End Sub
+            Dim respuestas As New List(Of String)
+            Clasificacion(b, Sub(w)
+                                 Base027.Clic(Base027.Ctl(w, "BActivarLectura"))
+                                 Dim plc As New Threading.Thread(Sub()
+                                                                     For Each trama In {"0928004", "09X8004", "RP"}
+                                                                         Dim r = "", ini = "", fin = ""
+                                                                         StrL.Utils.TcpIp.ClienteTcp.sh_EnviarDatos("PLC", "127.0.0.1", 5032, "@<2>" & trama & "@<3>", 10, "@<", ">", r, ini, fin)
+                                                                         respuestas.Add(r.Trim(ChrW(2), ChrW(3)))
+                                                                     Next
+                                                                 End Sub)
+                                 plc.Start()
+                                 Do While plc.IsAlive
+                                     Base027.Pausa(100)
+                                 Loop
+                                 Base027.Clic(Base027.Ctl(w, "BActivarLectura"))
+                             End Sub)
+            Assert.True(String.Join(" ", respuestas) = "OK7 ER7 ORP", String.Join(" ", respuestas) & " / " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
