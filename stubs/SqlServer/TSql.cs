@@ -34,7 +34,6 @@ namespace SqlServerStandIn
         HashSet<string> _tables = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
         bool _ddl;
         string _columns;
-        string _seed;
 
         public TSql(StandInConnection c) { _c = c; }
 
@@ -954,8 +953,7 @@ namespace SqlServerStandIn
             int name = Next(st, k);
             int grp = Next(st, name);
             var defs = Args(st[grp]);
-            string identity = null;
-            _seed = "1";
+            string identity = null, seedText = null;
             var outDefs = new List<string>();
             var pks = new List<List<N>>();
             foreach (var d in defs)
@@ -969,7 +967,7 @@ namespace SqlServerStandIn
                     continue;
                 }
                 var col = Column(d, out var ident);
-                if (ident) identity = N.Bare(d[0].Text);
+                if (ident != null) { identity = N.Bare(d[0].Text); seedText = ident; }
                 outDefs.Add(col);
             }
             for (int i = 0; i < defs.Count; i++)
@@ -987,7 +985,7 @@ namespace SqlServerStandIn
             }
             var create = "CREATE TABLE " + st[name] + " (" + string.Join(", ", outDefs.Where(x => x != null)) + ")";
             // IDENTITY(seed, ...): the table's AUTOINCREMENT counter starts below the seed, so its first id is the seed.
-            if (identity == null || !long.TryParse(_seed, out var seed) || seed <= 1) return create;
+            if (identity == null || !long.TryParse(seedText, out var seed) || seed <= 1) return create;
             var prefix = st[name].Parts != null ? st[name].Parts[0] + "." : "";
             return create + ";\nINSERT INTO " + prefix + "sqlite_sequence (name, seq) VALUES ('" + st[name].Last + "', " + (seed - 1) + ")";
         }
@@ -1004,9 +1002,10 @@ namespace SqlServerStandIn
         }
 
         /// <summary>A column definition in SQLite form: IDENTITY becomes INTEGER PRIMARY KEY AUTOINCREMENT, text columns COLLATE NOCASE, DEFAULT expressions in parentheses.</summary>
-        string Column(List<N> d, out bool identity)
+        /// <param name="identity">The IDENTITY's seed ("1" when it names none); null for no IDENTITY.</param>
+        string Column(List<N> d, out string identity)
         {
-            identity = false;
+            identity = null;
             var sb = new StringBuilder(d[0].ToString());
             int t = Next(d, 0);
             if (t < 0) return sb.ToString();
@@ -1031,7 +1030,7 @@ namespace SqlServerStandIn
             {
                 var n = d[i];
                 if (n.Kind == K.Ws) continue;
-                if (n.Is("IDENTITY")) { identity = true; if (Next(d, i) > 0 && d[Next(d, i)].Kind == K.Group) { i = Next(d, i); _seed = Text(Args(d[i])[0]); } continue; }
+                if (n.Is("IDENTITY")) { identity = "1"; if (Next(d, i) > 0 && d[Next(d, i)].Kind == K.Group) { i = Next(d, i); identity = Text(Args(d[i])[0]); } continue; }
                 if (n.Is("CLUSTERED") || n.Is("NONCLUSTERED") || n.Is("ROWGUIDCOL") || n.Is("SPARSE")) continue;
                 if (n.Is("NOT") && Next(d, i) > 0 && d[Next(d, i)].Is("FOR")) { i = Next(d, Next(d, Next(d, i))); continue; }
                 if (n.Is("COLLATE")) { rest.Append(" COLLATE NOCASE"); collate = true; i = Next(d, i); continue; }
@@ -1046,10 +1045,10 @@ namespace SqlServerStandIn
                     rest.Append(" DEFAULT " + text);
                     continue;
                 }
-                if (identity && n.Is("PRIMARY")) { i = Next(d, i); continue; }
+                if (identity != null && n.Is("PRIMARY")) { i = Next(d, i); continue; }
                 rest.Append(" " + n);
             }
-            if (identity) return sb + " INTEGER PRIMARY KEY AUTOINCREMENT" + rest;
+            if (identity != null) return sb + " INTEGER PRIMARY KEY AUTOINCREMENT" + rest;
             if (!collate && TextTypes.Contains(type)) rest.Append(" COLLATE NOCASE");
             return sb + " " + type + args + rest;
         }
@@ -1081,7 +1080,7 @@ namespace SqlServerStandIn
                 if (d.Count == 0 || d[0].Is("CONSTRAINT") || d[0].Is("PRIMARY") || d[0].Is("FOREIGN") || d[0].Is("UNIQUE") || d[0].Is("CHECK")) continue;
                 if (d[0].Is("COLUMN")) d.RemoveRange(0, Next(d, 0));
                 r.Add("ALTER TABLE " + st[tn] + " ADD COLUMN " + Column(d, out var ident));
-                if (ident) throw NS("ALTER TABLE ADD IDENTITY column");
+                if (ident != null) throw NS("ALTER TABLE ADD IDENTITY column");
             }
             return r;
         }
