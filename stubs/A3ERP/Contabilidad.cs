@@ -75,21 +75,21 @@ namespace a3ERPActiveX
                 var maestro = cobPag == "P" ? "PROVEED WHERE CODPRO" : "CLIENTES WHERE CODCLI";
                 if (Convert.ToInt32(A3.Valor(c, tr, "SELECT COUNT(*) FROM " + maestro + "=@p0", tercero)) == 0)
                     throw new COMException((cobPag == "P" ? "El proveedor " : "El cliente ") + tercero + " no existe");
-                var id = Insertar(c, tr, "EF", cobPag, tercero, fecha, importe, docPag, codBan);
-                using (var cmd = A3.Comando(c, tr, "UPDATE CARTERA SET SERIE=@p0, NUMDOC=@p1, REFERENCIA=@p2, FECHAFACTURA=@p3 WHERE IDCARTERA=@p4", serie, numDoc, referencia, fechaFactura, id))
-                    cmd.ExecuteNonQuery();
+                var id = Insertar(c, tr, "EF", cobPag, tercero, fecha, importe, docPag, codBan, serie, numDoc, referencia, fechaFactura);
                 tr.Commit();
                 return id;
             }
         }
 
-        static long Insertar(DbConnection c, DbTransaction tr, string procede, string cobPag, string tercero, DateTime fecha, double importe, string docPag, string codBan)
+        static long Insertar(DbConnection c, DbTransaction tr, string procede, string cobPag, string tercero, DateTime fecha, double importe, string docPag, string codBan,
+                             string serie = null, string numDoc = null, string referencia = null, object fechaFactura = null)
         {
             var id = A3.SiguienteId(c, tr, "CARTERA", "IDCARTERA");
             A3.Insertar(c, tr, "CARTERA", new Dictionary<string, object>
             {
                 ["IDCARTERA"] = id, ["PROCEDE"] = procede, ["PROCEDEID"] = id, ["COBPAG"] = cobPag, ["CODTERCERO"] = tercero, ["FECHA"] = fecha.Date,
-                ["IMPORTE"] = Math.Round(importe, 2), ["DOCPAG"] = docPag ?? "", ["CODBAN"] = codBan ?? "", ["RECIBIR"] = Remesable(c, tr, docPag)
+                ["IMPORTE"] = Math.Round(importe, 2), ["DOCPAG"] = docPag ?? "", ["CODBAN"] = codBan ?? "", ["RECIBIR"] = Remesable(c, tr, docPag),
+                ["SERIE"] = serie, ["NUMDOC"] = numDoc, ["REFERENCIA"] = referencia, ["FECHAFACTURA"] = fechaFactura
             });
             return id;
         }
