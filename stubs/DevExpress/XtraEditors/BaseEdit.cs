@@ -617,7 +617,7 @@ namespace DevExpress.XtraEditors
         public new RepositoryItemRadioGroup Properties => (RepositoryItemRadioGroup)base.Properties;
         public event EventHandler SelectedIndexChanged;
         protected override Control CreateInner() => new TableLayoutPanel();
-        // Items may share a value (several without one): the item chosen stands while its value is the edit value.
+        // Items may share a value (several without one): the item chosen stands while its value is the edit value, and choosing it is a change.
         int indice = -1;
         public int SelectedIndex
         {
@@ -647,7 +647,7 @@ namespace DevExpress.XtraEditors
             {
                 var item = Properties.Items[i]; int idx = i;
                 var rb = new RadioButton { Text = item.Description, Enabled = item.Enabled, AutoSize = false, Dock = DockStyle.Fill, Tag = item };
-                rb.CheckedChanged += (s, e) => { if (!Syncing && rb.Checked) { indice = idx; SetValueFromInner(Properties.Items[idx].Value); } };
+                rb.CheckedChanged += (s, e) => { if (!Syncing && rb.Checked) { int antes = SelectedIndex; indice = idx; if (!Equals(Properties.Items[idx].Value, EditValue)) SetValueFromInner(Properties.Items[idx].Value); else if (antes != idx) OnEditValueChanged(); } };
                 p.Controls.Add(rb, i % cols, i / cols);
             }
             p.ResumeLayout();
