@@ -419,7 +419,7 @@ Partial Public Class __Core
                             ' Unchanged prices are left alone, so repeated runs do not create new
                             ' versions.
                             If precioMarlo <> precio Then
-                                If ActualizarPrecio(idPrecio, precioMarlo, sFechaSQL) Then
+                                If ActualizarPrecio(idPrecio, precioMarlo, If(fechaCalculo = Nothing, CObj(sFechaSQL), fechaCalculo)) Then
                                     ' Counts only replacements that committed; a failed row does
                                     ' not stop the loop.
                                     nPreciosActualizados += 1
@@ -436,10 +436,10 @@ Partial Public Class __Core
                 End Function
                 ''' <summary>
                 ''' Replaces a price by cloning the row. The old row is closed at sFechaSQL and the
-                ''' clone opens at the same moment with the new price. sFechaSQL is an SQL date
-                ''' expression such as GETDATE(), not a literal.
+                ''' clone opens at the same moment with the new price. sFechaSQL is GETDATE() or the
+                ''' date itself, written as a value.
                 ''' </summary>
-                Function ActualizarPrecio(idPrecio As Integer, precioEur As Decimal, Optional sFechaSQL As String = "GETDATE()") As Boolean
+                Function ActualizarPrecio(idPrecio As Integer, precioEur As Decimal, Optional sFechaSQL As Object = "GETDATE()") As Boolean
                     Dim newid As Integer
                     Dim nid = Clonar(DataRow(idPrecio, False), "")
                     ' If the clone cannot be created, nothing is updated.

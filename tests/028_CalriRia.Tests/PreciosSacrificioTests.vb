@@ -28,7 +28,8 @@ Public Class PreciosSacrificioTests
     End Sub
 
     ' A parameter changed in its master writes its history (value and date); a price recalculated
-    ' for an earlier date takes the value the parameter had on that date.
+    ' for an earlier date chosen in the recalculation dialog takes the value the parameter had
+    ' then and opens on that date.
     <Fact>
     Public Sub UnPrecioRecalculadoAUnaFechaTomaElParametroDeEntonces()
         Using b As New Base
@@ -42,9 +43,18 @@ Public Class PreciosSacrificioTests
             Assert.True(parametros.Actualizar("LONJA", {"Valor"}, {"4.6"}), String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM MV_TarifasParametrosH WHERE Parametro='LONJA' AND Fecha IS NOT NULL"))
             Assert.Equal(4.6D, parametros.DimeValorParametro("LONJA", Today.AddDays(1)))
-            Dim n = 0
-            Assert.True(b.Core.Empresa.MatV.Tarifas.Precios.RecalcularPreciosConParametros(#2026-02-01#, 7, n, Nothing))
-            Assert.Equal("4.1", b.Valor("SELECT PrecioEur FROM MV_TarifasPrecios WHERE ValidoHasta IS NULL"))
+            ' The date is chosen in the recalculation dialog: "Indicar fecha" shows its date box.
+            Dim conFecha = False
+            b.Dialogos.Acciones("FrmMatVCalcularPrecios") = Sub(f)
+                                                                Dim ra = CType(Base.Ctl(f, "RaFecha"), Control)
+                                                                ra.Controls(0).Controls.OfType(Of RadioButton).First(Function(r) r.Text = "Indicar fecha").PerformClick()
+                                                                conFecha = CType(Base.Ctl(f, "GrFecha"), Control).Visible
+                                                                CType(Base.Ctl(f, "TFecha"), Control).Text = Format(#2026-02-01#, "d")
+                                                                Base.Clic(Base.Ctl(f, "BAceptar"))
+                                                            End Sub
+            Assert.True(b.Core.Empresa.MatV.Tarifas.Precios.RecalcularPreciosConParametros(), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(conFecha)
+            Assert.Equal("4.1", b.Valor("SELECT PrecioEur FROM MV_TarifasPrecios WHERE ValidoHasta IS NULL AND ValidoDesde>='2026-02-01' AND ValidoDesde<'2026-02-02'"))
         End Using
     End Sub
 
