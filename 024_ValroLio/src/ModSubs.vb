@@ -9,7 +9,7 @@ Module ModSubs
         If App.Auth IsNot Nothing Then
             If App.Auth.Autenticado Then
                 Dim frm As FrmMain = New FrmMain(App)
-                frm.ShowDialog()
+                Application.Run(frm)
             End If
         End If
         End
