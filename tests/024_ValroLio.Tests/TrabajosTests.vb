@@ -53,7 +53,12 @@ Public Class TrabajosTests
             b.Marcaje("E001", d, "08:00", "E") : b.Marcaje("E001", d, "12:00", "S") : b.Marcaje("E001", d, "12:30", "E") : b.Marcaje("E001", d, "16:05", "S")
             Dim f = b.Fichajes.Jornadas.WinForm_Maestro(Nothing, "")
             f.Show()
-            b.Intervalo(d, d)
+            b.Responder(Of TBF_IntervaloFechas)(Sub(i)
+                                                    For Each c In {"ce_FechaDesde", "ce_FechaHasta"} ' typed, Aceptar clicked with the cursor still in the box
+                                                        i.Controls.Find(c, True).First.Text = d.ToString("d")
+                                                    Next
+                                                    Base.Pulsar(i, "Aceptar")
+                                                End Sub)
             b.Responder(Of TBF_OpcionesMultiples)(Sub(o)
                                                      Application.DoEvents() ' painted, its bar at the right
                                                      Base.Pulsar(o, "Aceptar")

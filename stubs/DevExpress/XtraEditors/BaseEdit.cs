@@ -439,7 +439,7 @@ namespace DevExpress.XtraEditors
         public new RepositoryItemGridLookUpEdit Properties => (RepositoryItemGridLookUpEdit)base.Properties;
     }
 
-    /// <summary>Date editor: typed text is parsed on leaving; the drop-down shows a month calendar.</summary>
+    /// <summary>Date editor: typed text is parsed once it is a whole date, or on leaving; the drop-down shows a month calendar.</summary>
     public partial class DateEdit : PopupBaseEdit
     {
         ToolStripDropDown drop;
@@ -465,7 +465,8 @@ namespace DevExpress.XtraEditors
         protected override Control CreateInner()
         {
             var tb = new TextBox { BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle };
-            tb.TextChanged += (s, e) => OnTextChanged(e);
+            // A whole date typed counts at once, as DevExpress's masked edit takes each keystroke.
+            tb.TextChanged += (s, e) => { OnTextChanged(e); if (!Syncing && System.DateTime.TryParseExact(tb.Text.Trim(), Formato, null, System.Globalization.DateTimeStyles.None, out _)) Commit(); };
             tb.Enter += (s, e) => { editing = true; UpdateDisplay(); };
             tb.Leave += (s, e) => { editing = false; Commit(); };
             tb.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) Commit(); if (e.KeyCode == Keys.Down && e.Alt) ShowPopup(); };
