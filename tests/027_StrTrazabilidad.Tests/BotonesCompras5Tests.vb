@@ -37,6 +37,13 @@ Public Class BotonesCompras5Tests
                            v.SelectRow(v.FocusedRowHandle)
                        End Sub
             foco("W40-1")
+            ' Each step waits until what it checks holds, or 20 seconds.
+            Dim hasta = Sub(cumple As Func(Of Boolean))
+                            Dim fin = Now.AddSeconds(20)
+                            Do Until cumple() OrElse Now > fin
+                                Base027.Pausa(100)
+                            Loop
+                        End Sub
             ' Nuevo pedido opens the purchase document; Mostrar ficha del proveedor the supplier's card.
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FAlbCEditar") = Sub(w)
@@ -45,7 +52,7 @@ Public Class BotonesCompras5Tests
                                                  End Sub
             Base027.Clic(Base027.Ctl(l, "NuevoPedidoToolStripMenuItem"))
             Base027.Clic(Base027.Ctl(l, "MostrarFichaProveedorMenuItem"))
-            Base027.Pausa()
+            hasta(Function() vistos.Count > 0 AndAlso b.Dialogos.Vistos.Any(Function(x) x.StartsWith("Ficha de tercero W40P")))
             Assert.True(vistos.SequenceEqual({"FAlbCEditar"}), String.Join(" / ", b.Dialogos.Vistos))
             Assert.Contains(b.Dialogos.Vistos, Function(x) x.StartsWith("Ficha de tercero W40P"))
             ' Imprimir › Albarán de proveedor prints in its format.
@@ -60,7 +67,7 @@ Public Class BotonesCompras5Tests
             foco("W40-1")
             ElegirCodigo(b, "W40E")
             Base027.Clic(Base027.Ctl(l, "MeSelAsociarExpediente"))
-            Base027.Pausa()
+            hasta(Function() "W40D|W40E" = b.Valor("SELECT DEP_ORIGEN || '|' || EXPEDIENTE FROM " & cab & " WHERE COD_PEDIDO='W40-1'"))
             Assert.True("W40D|W40E" = b.Valor("SELECT DEP_ORIGEN || '|' || EXPEDIENTE FROM " & cab & " WHERE COD_PEDIDO='W40-1'"), String.Join(" / ", b.Dialogos.Vistos))
             ' The D.ori. and T.internos pickers fill their filter boxes.
             ElegirEnDatos(b, "W40D")
@@ -70,7 +77,7 @@ Public Class BotonesCompras5Tests
             ' Servir pedido closes the order (Cerrar y finalizar).
             b.Dialogos.Acciones("XF_DocCerrar") = Sub(w) Base027.Clic(Base027.Ctl(w, "BCierreTotal"))
             Base027.Clic(Base027.Ctl(l, "TSB_CerrarPedido"))
-            Base027.Pausa()
+            hasta(Function() "" <> b.Valor("SELECT IFNULL(FECHA_CIERRE,'') FROM " & cab & " WHERE COD_PEDIDO='W40-1'"))
             Assert.NotEqual("", b.Valor("SELECT IFNULL(FECHA_CIERRE,'') FROM " & cab & " WHERE COD_PEDIDO='W40-1'"))
             ' Anular asks the reason and voids W40-2; Borrar deletes W40-3.
             foco("W40-2")
@@ -83,7 +90,7 @@ Public Class BotonesCompras5Tests
             ' The expediente named in the filter opens on a double click of its label.
             Ctrl(l, "TExpedientes").Text = "W40E"
             GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctrl(l, "LExpedientes"), {EventArgs.Empty})
-            Base027.Pausa()
+            hasta(Function() b.Dialogos.Vistos.Any(Function(x) x.StartsWith("Edición de registro: Expedientes")))
             Assert.Contains(b.Dialogos.Vistos, Function(x) x.StartsWith("Edición de registro: Expedientes  -  Expediente='W40E'"))
             Parametros(b, {"AlbCFmtAlbaran", Nothing}, {"UsarExpedientes", Nothing})
         End Using

@@ -537,4 +537,31 @@ Public Class VentasTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Comparativos_PeriodicoMensualUnaFilaPorArticulo()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_ELEM_PEDIDO WHERE COD_PEDIDO LIKE 'W92%'")
+            b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO LIKE 'W92%'")
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO IN ('W92A', 'W92B')")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE) VALUES ('W92A', 'Lomo'), ('W92B', 'Paleta')")
+            Dim empresa = b.ST.Core.Sistema.Empresa.Codigo
+            For Each p In {({"W921", "2026-09-10"}), ({"W922", "2026-10-12"})}
+                b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, EMPRESA, COD_TERCERO, FECHA_ENTREGA, FECHA_CIERRE) VALUES ('" & p(0) & "', '" & empresa & "', 'C1', '" & p(1) & "', '" & p(1) & "')")
+            Next
+            For Each l In {"'W921', 1, 'W92A', 10", "'W921', 2, 'W92B', 20", "'W922', 1, 'W92A', 30", "'W922', 2, 'W92B', 40"}
+                b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, BASE_EUR) VALUES (" & l & ")")
+            Next
+            Dim f = b.Mostrar(New StrTrazabilidad.FAlbVComparativos)
+            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {EventArgs.Empty})
+            DirectCast(Ctrl(f, "TabC"), TabControl).SelectedIndex = 1
+            DirectCast(Ctrl(f, "OTipoLista_0"), RadioButton).Checked = True
+            Escribir(f, "TDesde", Format(#9/1/2026#, "d")) : Escribir(f, "THasta", Format(#10/31/2026#, "d"))
+            Base027.Clic(Base027.Ctl(f, "TSB_RehacerLista"))
+            Dim filas = DirectCast(Ctrl(f, "LV"), ListView).Items.Cast(Of ListViewItem).Where(Function(i) i.Text Like "W92*" OrElse i.Text Like "TOTAL*").
+                Select(Function(i) i.Text & "|" & i.SubItems(2).Text & "|" & i.SubItems(3).Text).ToArray
+            Assert.True({"W92A|" & Format(10, "0.00") & "|" & Format(30, "0.00"), "W92B|" & Format(20, "0.00") & "|" & Format(40, "0.00")}.
+                SequenceEqual(filas.Take(2)) AndAlso filas.Length = 3 AndAlso filas(2).EndsWith("|" & Format(70, "0.00")), String.Join(" / ", b.Dialogos.Vistos.Concat(filas)))
+        End Using
+    End Sub
+
 End Class

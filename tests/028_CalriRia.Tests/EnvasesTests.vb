@@ -25,7 +25,7 @@ Public Class EnvasesTests
             Assert.True(b.Core.Empresa.Envases.WinPantallaControlEnvases("P-ENV"))
             Assert.True(b.Valor("SELECT DESCRIPCION FROM TB_PED_ENVASES WHERE COD_PEDIDO='P-ENV' AND LINEA=1") = "Caja verde", String.Join(" / ", b.Dialogos.Vistos))
             Assert.Equal(5D, CDec(b.Valor("SELECT UDS_ENTREGADAS FROM TB_PED_ENVASES WHERE COD_PEDIDO='P-ENV'")))
-            Assert.Equal(2, filas) ' the line and the totals row
+            Assert.Equal(3, filas) ' the line, the separator and the totals row
             Assert.Empty(b.Dialogos.Vistos)
         End Using
     End Sub

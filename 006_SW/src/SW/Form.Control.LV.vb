@@ -25,8 +25,8 @@ Namespace SW.Form
             ''' holding the id), emptied first unless agregar; with limpiar the columns laid out here
             ''' from an earlier table are laid out anew from this one, while the list's own columns
             ''' stay (each data row gets a cell per column). Columns described in columnas take their
-            ''' format and width; when any of them sums or averages, a last row "TOTAL" holds those
-            ''' results. Returns the number of data rows.
+            ''' format and width; when any of them sums or averages, a blank separator row and a last
+            ''' row "TOTAL" holding those results close the list. Returns the number of data rows.
             ''' </summary>
             Public Shared Function RellenaLV(lv As WF.ListView, datos As DataTable, Optional columnas As PropiedadesColumnas() = Nothing,
                                              Optional limpiar As Boolean = True, Optional anchoMinimo As Integer = 0,
@@ -83,6 +83,7 @@ Namespace SW.Form
                         End If
                     Next
                     If hayTotales AndAlso datos.Rows.Count > 0 Then
+                        lv.Items.Add(New WF.ListViewItem(Enumerable.Repeat("", lv.Columns.Count).ToArray))
                         Dim tot As New WF.ListViewItem("TOTAL")
                         For i As Integer = 1 To datos.Columns.Count - 1
                             Dim p As PropiedadesColumnas = Nothing
