@@ -154,8 +154,9 @@ Public Class EsquemaTests
         End Using
     End Sub
 
-    ' Procesar archivos: a file in a process's folder gives its variables from the line, position
-    ' and length defined (trimmed where asked), runs the action with them and is moved to RutaOk.
+    ' Procesar archivos: a process made in Acciones › Nuevo keeps its action typed whole; a file in
+    ' its folder gives its variables from the line, position and length defined (trimmed where
+    ' asked), runs the action with them and is moved to RutaOk.
     <Fact>
     Public Sub ProcesarArchivos_VariablesAccionYArchivoMovido()
         Using b As New Base027
@@ -164,12 +165,29 @@ Public Class EsquemaTests
             IO.File.WriteAllText(IO.Path.Combine(dir, "a.txt"), "ELEM0042" & vbCrLf & "UBI  P3  " & vbCrLf)
             b.Sql("DELETE FROM UT_ProcesoArchivos")
             b.Sql("DELETE FROM UT_ProcesoArchivosVar")
-            b.Sql("INSERT INTO UT_ProcesoArchivos (Proceso, Accion, RutaOk, Ruta, Filtro, SegundosComprobacion) VALUES ('P95', " &
-                  "'SQL:UPDATE TB_CALIDAD_CONC SET DESCRIPCION=''{{E}}/{{U}}'' WHERE CONCEPTO=''P95''', 'ok', '" & dir & "', '*.txt', 1)")
             b.Sql("INSERT INTO UT_ProcesoArchivosVar (Proceso, Variable, Linea, Posicion, Longitud, Recortar) VALUES ('P95', 'E', 1, 5, 4, 0), ('P95', 'U', 2, 4, 5, 1)")
             b.Sql("DELETE FROM TB_CALIDAD_CONC WHERE CONCEPTO='P95'")
             b.Sql("INSERT INTO TB_CALIDAD_CONC (CONCEPTO) VALUES ('P95')")
+            Dim accion = "SQL:UPDATE TB_CALIDAD_CONC SET DESCRIPCION='{{E}}/{{U}}' WHERE CONCEPTO='P95'"
+            b.Dialogos.Acciones("FEdicion") = Sub(e)
+                                                  Dim fe = DirectCast(e, NorsaNia.FEdicion)
+                                                  For Each c In {"Proceso=P95", "RutaOk=ok", "Ruta=" & dir, "Filtro=*.txt", "SegundosComprobacion=1"}
+                                                      fe.DimeControl(c.Split("="c)(0)).Text = c.Substring(c.IndexOf("="c) + 1)
+                                                  Next
+                                                  ' The action typed key by key: the box takes no more keys than its length.
+                                                  Dim caja = CerradorDialogos.Todos(fe.DimeControl("Accion")).OfType(Of TextBox).First
+                                                  For Each ch In accion
+                                                      GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(caja, {Message.Create(caja.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)})
+                                                  Next
+                                                  fe.StrLayout.PulsarAceptar()
+                                              End Sub
             Dim f = b.Mostrar(New StrTrazabilidad.XF_ProcesarArchivos)
+            DirectCast(Base027.Ctl(f, "BBI_Acciones"), DevExpress.XtraBars.BarItem).PerformClick()
+            Dim acciones = Base027.Abierto("FMaestro")
+            DirectCast(Base027.Ctl(acciones, "TSB_Nuevo"), DevExpress.XtraBars.BarItem).PerformClick()
+            Base027.Pausa()
+            acciones.Close()
+            Assert.Equal(accion, b.Valor("SELECT Accion FROM UT_ProcesoArchivos WHERE Proceso='P95'"))
             DirectCast(Base027.Ctl(f, "BBI_Iniciar"), DevExpress.XtraBars.BarItem).PerformClick()
             Dim fin = Now.AddSeconds(10)
             Do While IO.File.Exists(IO.Path.Combine(dir, "a.txt")) AndAlso Now < fin

@@ -6106,7 +6106,7 @@ CREATE TABLE UT_ProcesoArchivos (
     UsuarioAnulacion varchar(20),
     FechaAnulacion datetime,
     Observacion text,
-    Accion varchar(50),
+    Accion text,
     RutaOk varchar(100),
     RutaKo varchar(100),
     Ruta varchar(100),
