@@ -415,7 +415,7 @@ Partial Public Class __Core
                             ' Supplier and farmer placeholders evaluate to 0 here, so the stored
                             ' PrecioEur of formulas using them is not the price DimePrecioEur
                             ' returns.
-                            precioMarlo = Parametros.ReemplazarParametros(formula, formato, "", "", fechaCalculo)
+                            precioMarlo = Parametros.ReemplazarParametros(formula, formato, "", "")
                             ' Unchanged prices are left alone, so repeated runs do not create new
                             ' versions.
                             If precioMarlo <> precio Then
@@ -553,7 +553,7 @@ Partial Public Class __Core
                 ''' the generic "#[" loop, which would otherwise read "Tercero:x" as a parameter
                 ''' name. An empty tercero or ganadero turns its placeholders into 0.
                 ''' </summary>
-                Function ReemplazarParametros(formula As String, formato As String, tercero As String, ganadero As String, Optional fecha As Date = Nothing) As Decimal
+                Function ReemplazarParametros(formula As String, formato As String, tercero As String, ganadero As String) As Decimal
                     Dim n As Integer
                     Dim c As String
                     Dim Precio As Decimal
@@ -592,14 +592,15 @@ Partial Public Class __Core
                             Exit While
                         End If
                     End While
-                    ' The generic pass takes each parameter's value at fecha from its history,
-                    ' or its current value when no date is given.
+                    ' The generic pass uses only current parameter values, through the
+                    ' one-argument DimeValorParametro. It ignores any calculation date, so dated
+                    ' history never reaches a formula.
                     n = 0
                     While n <= 1000
                         n += 1
                         If InStr(formula, "#[") > 0 Then
                             c = StrExtensiones.Extensiones.STR_TextoEntreTexto(formula, "#[", "]")
-                            Dim v As Decimal = If(fecha = Nothing, Me.DimeValorParametro(c), Me.DimeValorParametro(c, fecha))
+                            Dim v As Decimal = Me.DimeValorParametro(c)
                             formula = formula.Replace("#[" & c & "]", _DB.SQL.A_Numero(v))
                         Else
                             Exit While

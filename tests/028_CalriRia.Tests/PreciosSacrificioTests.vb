@@ -27,34 +27,37 @@ Public Class PreciosSacrificioTests
         End Using
     End Sub
 
-    ' A parameter changed in its master writes its history (value and date); a price recalculated
-    ' for an earlier date chosen in the recalculation dialog takes the value the parameter had
-    ' then and opens on that date.
+    ' A price recalculated for a date chosen in the recalculation dialog takes its parameters'
+    ' current values, a parameter made and never edited as well: unchanged, it is left alone;
+    ' changed, the old price is closed and the new one opens on that date.
     <Fact>
-    Public Sub UnPrecioRecalculadoAUnaFechaTomaElParametroDeEntonces()
+    Public Sub UnPrecioRecalculadoAUnaFechaTomaElValorActualDelParametro()
         Using b As New Base
             b.Sql("DELETE FROM MV_TarifasPrecios")
             b.Sql("DELETE FROM MV_TarifasParametros")
             b.Sql("DELETE FROM MV_TarifasParametrosH")
-            b.Sql("INSERT INTO MV_TarifasParametros (Parametro, Nombre, Valor) VALUES ('LONJA', 'Lonja', '4.1')")
-            b.Sql("INSERT INTO MV_TarifasParametrosH (Parametro, Valor, Fecha) VALUES ('LONJA', 4.1, '2026-01-01')")
-            b.Sql("INSERT INTO MV_TarifasPrecios (IdTarifa, ValidoDesde, PrecioEur, Formula, Formato) VALUES (7, '2026-01-01', 0, '#[LONJA]', '0.00')")
             Dim parametros = b.Core.Empresa.MatV.Tarifas.Precios.Parametros
-            Assert.True(parametros.Actualizar("LONJA", {"Valor"}, {"4.6"}), String.Join(" / ", b.Dialogos.Vistos))
-            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM MV_TarifasParametrosH WHERE Parametro='LONJA' AND Fecha IS NOT NULL"))
-            Assert.Equal(4.6D, parametros.DimeValorParametro("LONJA", Today.AddDays(1)))
+            parametros.Nuevo({"Parametro", "Nombre", "Valor"}, {"PORC", "Porcentaje", "2.40"})
+            b.Sql("INSERT INTO MV_TarifasPrecios (IdTarifa, ValidoDesde, PrecioEur, Formula, Formato) VALUES (7, '2026-01-01', 2.5, '#[PORC]+0.10', '0.00')")
             ' The date is chosen in the recalculation dialog: "Indicar fecha" shows its date box.
             Dim conFecha = False
-            b.Dialogos.Acciones("FrmMatVCalcularPrecios") = Sub(f)
-                                                                Dim ra = CType(Base.Ctl(f, "RaFecha"), Control)
-                                                                ra.Controls(0).Controls.OfType(Of RadioButton).First(Function(r) r.Text = "Indicar fecha").PerformClick()
-                                                                conFecha = CType(Base.Ctl(f, "GrFecha"), Control).Visible
-                                                                CType(Base.Ctl(f, "TFecha"), Control).Text = Format(#2026-02-01#, "d")
-                                                                Base.Clic(Base.Ctl(f, "BAceptar"))
-                                                            End Sub
-            Assert.True(b.Core.Empresa.MatV.Tarifas.Precios.RecalcularPreciosConParametros(), String.Join(" / ", b.Dialogos.Vistos))
-            Assert.True(conFecha)
-            Assert.Equal("4.1", b.Valor("SELECT PrecioEur FROM MV_TarifasPrecios WHERE ValidoHasta IS NULL AND ValidoDesde>='2026-02-01' AND ValidoDesde<'2026-02-02'"))
+            Dim recalcular = Sub()
+                                 b.Dialogos.Acciones("FrmMatVCalcularPrecios") = Sub(f)
+                                                                                     Dim ra = CType(Base.Ctl(f, "RaFecha"), Control)
+                                                                                     ra.Controls(0).Controls.OfType(Of RadioButton).First(Function(r) r.Text = "Indicar fecha").PerformClick()
+                                                                                     conFecha = CType(Base.Ctl(f, "GrFecha"), Control).Visible
+                                                                                     CType(Base.Ctl(f, "TFecha"), Control).Text = Format(#2026-02-01#, "d")
+                                                                                     Base.Clic(Base.Ctl(f, "BAceptar"))
+                                                                                 End Sub
+                                 Assert.True(b.Core.Empresa.MatV.Tarifas.Precios.RecalcularPreciosConParametros(), String.Join(" / ", b.Dialogos.Vistos))
+                                 Assert.True(conFecha)
+                             End Sub
+            Dim precios = Function() b.Valor("SELECT GROUP_CONCAT(PrecioEur || ':' || substr(ValidoDesde, 1, 10) || '-' || COALESCE(substr(ValidoHasta, 1, 10), ''), ',') FROM (SELECT * FROM MV_TarifasPrecios ORDER BY IdPrecio)")
+            recalcular()
+            Assert.Equal("2.5:2026-01-01-", precios())
+            Assert.True(parametros.Actualizar("PORC", {"Valor"}, {"2.70"}), String.Join(" / ", b.Dialogos.Vistos))
+            recalcular()
+            Assert.Equal("2.5:2026-01-01-2026-02-01,2.8:2026-02-01-", precios())
         End Using
     End Sub
 
