@@ -34,6 +34,7 @@ Public Class BotonesAlbV3Tests
         Dim m = b.Mostrar(New LorvaRa.FMain)
         Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
         Dim l = Base027.Abierto("FAlbVLista")
+        DirectCast(Base027.Ctl(l, "CoPreparados"), ComboBox).SelectedIndex = 2 ' Todos: its orders are open
         DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "W37"
         Base027.Llamar(l, "RellenaLV")
         Return l

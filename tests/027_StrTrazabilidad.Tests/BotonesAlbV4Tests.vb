@@ -28,6 +28,7 @@ Public Class BotonesAlbV4Tests
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
             Dim l = Base027.Abierto("FAlbVLista")
+            DirectCast(Base027.Ctl(l, "CoPreparados"), ComboBox).SelectedIndex = 2 ' Todos: its orders are open
             Ctrl(l, "TCliente").Text = "W41"
             Base027.Llamar(l, "RellenaLV")
             Vista(l).FocusedRowHandle = 0

@@ -35,6 +35,7 @@ Public Class BotonesListas5Tests
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
             Dim l = Base027.Abierto("FAlbVLista")
+            DirectCast(Base027.Ctl(l, "CoPreparados"), ComboBox).SelectedIndex = 2 ' Todos: its orders are open
             Escribir(l, "TCliente", "W39")
             Base027.Llamar(l, "RellenaLV")
             Assert.Equal(1, Todas(l).SelectedRowsCount)

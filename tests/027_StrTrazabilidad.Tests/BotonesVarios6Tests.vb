@@ -72,6 +72,7 @@ Public Class BotonesVarios6Tests
             Dim m = b.Mostrar(New LorvaRa.FMain)
             Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
             Dim l = Base027.Abierto("FAlbVLista")
+            DirectCast(Base027.Ctl(l, "CoPreparados"), ComboBox).SelectedIndex = 2 ' Todos: its orders are open
             ' The list on another client; the client typed, the import then refills it on HJ6.
             Escribir(l, "TCliente", "HJ6X")
             Base027.Llamar(l, "RellenaLV")

@@ -11,7 +11,7 @@ Public Class BotonesVentasTests
 
     ' Customer type W3C, customers W3A (centres 0, 1) and W3B, agent W3G, delivery man W3R, route
     ' W3T, vehicle W3V; three orders: W3A centre 1 and centre 0 on the 3rd, W3B on the 4th, all of
-    ' agent W3G. Then FMain's Ventas › Albaranes › Lista.
+    ' agent W3G. Then FMain's Ventas › Pedidos › Lista.
     Private Shared Function Lista(b As Base027, ByRef pedidos() As String) As Form
         b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W3C'")
         b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('W3C', 'Clientes W3', 'C')")
@@ -36,7 +36,7 @@ Public Class BotonesVentasTests
                    docs.AlbV.GrabarCabecera("V", "W3B", "0", #12/4/2026#, #12/4/2026#, "W3C")}
         b.Sql("UPDATE " & docs.TablaAlbVCab & " SET AGENTE='W3G' WHERE COD_TERCERO LIKE 'W3%'")
         Dim m = b.Mostrar(New LorvaRa.FMain)
-        Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
+        Base027.Clic(Base027.Ctl(m, "VentasPedLista"))
         Return Base027.Abierto("FAlbVLista")
     End Function
 
@@ -100,6 +100,29 @@ Public Class BotonesVentasTests
         End Using
     End Sub
 
+
+    ' W3B's order closed and invoiced in Portugal: Pedidos lists the two open, Albaranes the closed
+    ' one, Todos the three, each with its count; Todos narrowed by Albaranes sin factura and by País.
+    <Fact>
+    Public Sub Lista_PedidosAlbaranesYTodos_ConSuCuenta_YFiltrosDeFacturaYLocalizacion()
+        Using b As New Base027
+            Dim p() As String = Nothing
+            Dim l = Lista(b, p)
+            b.Sql("UPDATE " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " SET FECHA_CIERRE='2026-12-05', COD_FACTURA='W3F', PAIS='PT' WHERE COD_PEDIDO='" & p(2) & "'")
+            DirectCast(Base027.Ctl(l, "TTipo"), Control).Text = "W3C"
+            Dim Ver = Function(c As String, i As Integer) As String
+                          DirectCast(Base027.Ctl(l, c), ComboBox).SelectedIndex = i
+                          Base027.Clic(Base027.Ctl(l, "TS_RehacerLista"))
+                          Return String.Join(",", Filas(l).OrderBy(Function(x) x)) & "|" & Texto(l, "LNRegistros")
+                      End Function
+            Assert.Equal(p(0) & "," & p(1) & "|2", Ver("CoPreparados", 0))
+            Assert.Equal(p(2) & "|1", Ver("CoPreparados", 1))
+            Assert.Equal(String.Join(",", p) & "|3", Ver("CoPreparados", 2))
+            Assert.Equal(p(0) & "," & p(1) & "|2", Ver("CoFacturados", 3))
+            DirectCast(Base027.Ctl(l, "TPais"), Control).Text = "PT"
+            Assert.Equal(p(2) & "|1", Ver("CoFacturados", 1))
+        End Using
+    End Sub
 
     <Fact>
     Public Sub Lista_CopiarEditarPrepararImprimirYCerrar()

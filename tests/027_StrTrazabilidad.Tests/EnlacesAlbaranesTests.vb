@@ -34,6 +34,7 @@ Public Class EnlacesAlbaranesTests
         Dim m = b.Mostrar(New LorvaRa.FMain)
         Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
         Dim l = Base027.Abierto("FAlbVLista")
+        DirectCast(Base027.Ctl(l, "CoPreparados"), ComboBox).SelectedIndex = 2 ' Todos: its orders are open
         DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "CDA"
         Base027.Llamar(l, "RellenaLV")
         DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV.SelectRow(0)

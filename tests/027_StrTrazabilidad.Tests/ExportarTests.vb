@@ -28,6 +28,7 @@ Public Class ExportarTests
 
             Base027.Clic(Base027.Ctl(m, "VentasAlbLista"))
             Dim l = Base027.Abierto("FAlbVLista")
+            DirectCast(Base027.Ctl(l, "CoPreparados"), ComboBox).SelectedIndex = 2 ' Todos: its orders are open
             DirectCast(Base027.Ctl(l, "TCliente"), Control).Text = "CEXP"
             Base027.Llamar(l, "RellenaLV")
             Dim gv = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV

@@ -848,6 +848,12 @@ Partial Public Class FAlbVLista
         Try
             SW.Form.Posicion.Recuperar(Me, "ALBV_LISTA")
             If CoPreparados.Items.Count = 0 Then CoPreparados.Items.AddRange({"Pedidos", "Albaranes", "Todos"})
+            CoConformados.Items.AddRange({"Sin conformar", "Conformados", "Todos"})
+            CoConformados.SelectedIndex = 2
+            CoFacturados.Items.AddRange({"Indiferente", "Facturados", "Facturados con nota de crédito", "Albaranes sin factura"})
+            CoFacturados.SelectedIndex = 0
+            CoExportados.Items.AddRange({"Sin exportar", "Exportados", "Todos"})
+            CoExportados.SelectedIndex = 2
             CoPreparados.SelectedIndex = If(_VerAlbaranes, 1, 0)
             If _CodFactura <> "" Then TFactura.Text = _CodFactura
             OcultarControles()

@@ -31,7 +31,41 @@ Namespace StrTrazabilidad
             f &= q.DimeFiltroSucesivo(TablaCab, "COMERCIAL_INT", TComercialInt.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "REPARTIDOR", TRepart.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "COD_RUTA", TRutas.Text, False, False, ";")
-            f &= q.DimeFiltroSucesivo(TablaCab, "COD_FRA", TFactura.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "COD_FACTURA", TFactura.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "TIPFAC", TTipFac.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "PROVINCIA", TProvincia.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "CDPOSTAL", TCodPostal.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "PAIS", TPais.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "IdDocControlTte", TDocTte.Text, False, True, ";")
+            If TSerieFra.Text & TNumDefinitivoFra.Text <> "" Then
+                f &= " AND " & TablaCab & ".COD_FACTURA IN (SELECT COD_FACTURA FROM " & TablaFraVCab & " WHERE 1=1" & q.DimeFiltroSucesivo("", "SERIE", TSerieFra.Text, False, False, ";") &
+                     q.DimeFiltroSucesivo("", "NUMEROD", TNumDefinitivoFra.Text, False, True, ";") & ")"
+            End If
+            ' 0 orders (still open), 1 delivery notes (closed), 2 both.
+            Select Case CoPreparados.SelectedIndex
+                Case 0 : f &= " AND " & TablaCab & ".FECHA_CIERRE IS NULL "
+                Case 1 : f &= " AND " & TablaCab & ".FECHA_CIERRE IS NOT NULL "
+            End Select
+            ' The notes' combos, switched off in the orders list, add no condition there.
+            If CoConformados.Enabled Then
+                Select Case CoConformados.SelectedIndex
+                    Case 0 : f &= " AND (" & TablaCab & ".CH_CONFORMADO=0 OR " & TablaCab & ".CH_CONFORMADO IS NULL) "
+                    Case 1 : f &= " AND " & TablaCab & ".CH_CONFORMADO=1 "
+                End Select
+            End If
+            If CoFacturados.Enabled Then
+                Select Case CoFacturados.SelectedIndex
+                    Case 1 : f &= " AND " & TablaCab & ".COD_FACTURA IS NOT NULL "
+                    Case 2 : f &= " AND " & TablaCab & ".COD_FACTURA IN (SELECT COD_FACTURA FROM " & TablaFraVCab & " WHERE CH_RECTIFICATIVA=1) "
+                    Case 3 : f &= " AND " & TablaCab & ".COD_FACTURA IS NULL "
+                End Select
+            End If
+            If CoExportados.Enabled Then
+                Select Case CoExportados.SelectedIndex
+                    Case 0 : f &= " AND (" & TablaCab & ".EXPORTADO=0 OR " & TablaCab & ".EXPORTADO IS NULL) "
+                    Case 1 : f &= " AND " & TablaCab & ".EXPORTADO=1 "
+                End Select
+            End If
             f &= q.CondicionFechas(TablaCab & ".FECHA_PEDIDO", TFPedidoIni.Text, TFPedidoFin.Text, True, False)
             f &= q.CondicionFechas(TablaCab & ".FECHA_ENTREGA", TFEntregaIni.Text, TFEntregaFin.Text, True, False)
             f &= q.CondicionFechas(TablaCab & ".FECHA_CIERRE", TFCierreIni.Text, TFCierreFin.Text, True, False)
@@ -75,7 +109,9 @@ Namespace StrTrazabilidad
                 If w <> "" Then Sql &= " WHERE " & w
                 Sql &= " ORDER BY C.COD_PEDIDO" & If(Lineas, ",L.SIGES_NMLINEA", "")
                 _UltimaSql = Sql
-                Return If(Lineas, _StrGridLin, _StrGrid).RellenaLista(Sql)
+                Dim g = If(Lineas, _StrGridLin, _StrGrid)
+                RellenaLV = g.RellenaLista(Sql)
+                If Lineas Then LNRegistrosLin.Text = g.GridV.RowCount.ToString Else LNRegistros.Text = g.GridV.RowCount.ToString
             Catch ex As Exception
                 MostrarError(ex)
                 Return False
