@@ -57,6 +57,31 @@ Public Class FichaElementoTests
         End Try
     End Sub
 
+    ' The list of all elements narrowed by the purchase lot (Partida compra) and by the country of
+    ' birth (Países › Nacido).
+    <Fact>
+    Public Sub Lista_PorPartidaYPorPaisDeOrigen()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("UPDATE ELEM_RECEPCION SET Partida='W3P' WHERE ID='" & IdElem & "'")
+            b.Sql("UPDATE ELEM_RECEPCION SET PAIS_ORIGEN='W3' WHERE ID='" & IdOrigen & "'")
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FElementosLista") = Sub(l)
+                                                         Base027.Llamar(l, "FElementosLista_Activated", l, EventArgs.Empty)
+                                                         For Each c In {"TPartida", "TPaisOri"}
+                                                             Ctrl(l, c).Text = If(c = "TPartida", "W3P", "W3")
+                                                             Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+                                                             Dim v = DirectCast(Base027.Ctl(l, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                             vistos.Add(String.Join(",", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)("ID").ToString)))
+                                                             Ctrl(l, c).Text = ""
+                                                         Next
+                                                         l.Close()
+                                                     End Sub
+            StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, StrTrazabilidad.FElementosLista.tiposRegistros.Todos)
+            Assert.Equal({IdElem, IdOrigen}, vistos)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Editar_MuestraElElemento_LosSelectoresEligen_YAceptarGrabaLoCambiado()
         Using b As New Base027

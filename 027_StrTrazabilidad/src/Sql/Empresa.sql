@@ -777,6 +777,9 @@ CREATE TABLE ELEM_RECEPCION (
     ProcesoDes varchar(20),
     TipoTrDes varchar(20),
     USUARIO_REV varchar(20),
+    -- The sublots an entry into transformation records (ProduccionElementos.EntradaEnTransformacion).
+    SubloteIni int,
+    SubloteFin int,
     LineaProduccion varchar(50),
     PRIMARY KEY (ID)
 );
