@@ -48,6 +48,29 @@ Public Class BotonesMatanza5Tests
         Next
     End Sub
 
+    ' Lots list narrowed by the Número typed, then by Maquila chosen in its Situación.
+    <Fact>
+    Public Sub Partidas_FiltroPorNumeroYPorMaquila()
+        Using b As New Base027
+            b.Sql("UPDATE MV_Partidas SET Numero=3901 WHERE Id=" & Lote(b, "W39A", "ES390000001|200|10"))
+            b.Sql("UPDATE MV_Partidas SET EsMaquila=1 WHERE Id=" & Lote(b, "W39B", "ES390000002|200|10"))
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatVPartidas") =
+                Sub(lista)
+                    DirectCast(Base027.Ctl(lista, "TNumero"), Control).Text = "3901"
+                    For i = 0 To 1
+                        Base027.Clic(Base027.Ctl(lista, "TSB_RehacerLista"))
+                        vistos.Add(String.Join(",", Enumerable.Range(0, Vista(lista).RowCount).Select(Function(r) Convert.ToString(Vista(lista).GetRowCellValue(r, "CodTercero"))).Where(Function(t) t.StartsWith("W39"))))
+                        DirectCast(Base027.Ctl(lista, "TNumero"), Control).Text = ""
+                        DirectCast(Base027.Ctl(lista, "CoMaquila"), ComboBox).SelectedIndex = 1
+                    Next
+                    lista.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.Partidas.PantallaLista(Nothing)
+            Assert.Equal({"W39A", "W39B"}, vistos)
+        End Using
+    End Sub
+
     ' Lots list: Selección › Exportar writes only the chosen lot through the template asked.
     <Fact>
     Public Sub Partidas_ExportarSeleccion()

@@ -79,6 +79,10 @@ Public Class BotonesVacunoTests
                         fechas.Add(Texto(lista, "T" & f))
                     Next
                     vistos.Add(String.Join(",", fechas))
+                    ' Only the farmer and the lot's dates stay in the filter.
+                    For Each t In {"TTipo", "TEntradorCodigo", "TEntradorTipo", "TFechaCierreDesde", "TFechaCierreHasta", "TFechaExpDesde", "TFechaExpHasta"}
+                        DirectCast(Base027.Ctl(lista, t), Control).Text = ""
+                    Next
                     Base027.Clic(Base027.Ctl(lista, "RehacerListaMenuItem"))
                     Dim v = Vista(lista)
                     vistos.Add(String.Join(",", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetRowCellValue(i, "CodTercero").ToString)))

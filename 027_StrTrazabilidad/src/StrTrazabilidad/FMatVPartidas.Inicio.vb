@@ -10,6 +10,12 @@ Namespace StrTrazabilidad
         Private Sub FMatVPartidas_Load(sender As Object, e As EventArgs) Handles Me.Load
             _StrGrid = New DorraLor.XtraGridManager(GridControl1, _Sesion.Db, "StrT_MatV_Partidas")
             Dim Listado As New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados, CoLista, CalriRia.__Core.__Herramientas.__Listados.Tipos.MatV, InformesMenuItem, AddressOf CorrigeSqlListado)
+            CoEstado.Items.AddRange({"Provisional", "En matanza", "Definitiva", "Todas"}) : CoEstado.SelectedIndex = 3
+            CoExportado.Items.AddRange({"Sin exportar", "Exportadas", "Todas"}) : CoExportado.SelectedIndex = 2
+            CoAnulacion.Items.AddRange({"Normales", "Anuladas", "Todas"}) : CoAnulacion.SelectedIndex = 0
+            CoLiqCompr.Items.AddRange({"Sin liquidar", "Liquidadas", "Todas"}) : CoLiqCompr.SelectedIndex = 2
+            CoLiqMaquila.Items.AddRange({"Sin liquidar", "Liquidadas", "Todas"}) : CoLiqMaquila.SelectedIndex = 2
+            CoMaquila.Items.AddRange({"Sin maquila", "Maquila", "Todas"}) : CoMaquila.SelectedIndex = 2
             RellenaLista()
             _FormCargado = True
         End Sub
@@ -17,9 +23,33 @@ Namespace StrTrazabilidad
         Private Function RellenaLista() As Boolean
             Try
                 Dim q = _Sesion.Db.SQL
-                Dim Filtro As String = "C.FechaAnulacion IS NULL" & q.CondicionFechas("C.Fecha", TFechaDesde.Text, TFechaHasta.Text)
+                Dim Filtro As String = "1=1" & q.CondicionFechas("C.Fecha", TFechaDesde.Text, TFechaHasta.Text)
+                Filtro &= q.CondicionFechas("C.FechaCierre", TFechaCierreDesde.Text, TFechaCierreHasta.Text)
+                Filtro &= q.CondicionFechas("C.FechaExportacion", TFechaExpDesde.Text, TFechaExpHasta.Text)
                 If TTercero.Text <> "" Then Filtro &= " AND C.CodTercero=" & q.PonComillas(TTercero.Text)
                 Filtro &= q.DimeFiltroSucesivo("C", "Comercial", TComercial.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "Empresa", TEmpresa.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "Delegacion", TDelega.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "Ejercicio", TEjercicio.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "Serie", TSerie.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "Matadero", TMatadero.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "TipoTercero", TTipo.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "CodCentro", TCentro.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "Explotacion", TExplotacion.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "EntradorTipo", TEntradorTipo.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "EntradorCodigo", TEntradorCodigo.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "EntradorCentro", TEntradorCentro.Text)
+                Filtro &= q.DimeFiltroSucesivo("C", "Numero", TNumero.Text, False, True) & q.DimeFiltroSucesivo("C", "Id", TId.Text, False, True)
+                If CoEstado.SelectedIndex >= 0 AndAlso CoEstado.SelectedIndex < 3 Then Filtro &= " AND C.Estado=" & q.PonComillas("PED"(CoEstado.SelectedIndex))
+                If CoMaquila.SelectedIndex = 0 Then Filtro &= " AND COALESCE(C.EsMaquila,0)=0"
+                If CoMaquila.SelectedIndex = 1 Then Filtro &= " AND C.EsMaquila=1"
+                ' Index 0 lists the lots without the date, 1 those with it, any other all.
+                Dim PorFecha = Sub(Co As ComboBox, Campo As String)
+                                   If Co.SelectedIndex = 0 Then Filtro &= " AND C." & Campo & " IS NULL"
+                                   If Co.SelectedIndex = 1 Then Filtro &= " AND C." & Campo & " IS NOT NULL"
+                               End Sub
+                PorFecha(CoExportado, "FechaExportacion") : PorFecha(CoAnulacion, "FechaAnulacion")
+                PorFecha(CoLiqCompr, "FechaLiquidacionC") : PorFecha(CoLiqMaquila, "FechaLiquidacion")
                 _UltimoFiltro = Filtro
                 ' The listing chosen in CoLista, else the lots with their animals.
                 Dim Sql As String = SqlListado(Filtro)
