@@ -125,6 +125,30 @@ Public Class BotonesMatanza5Tests
     End Sub
 
     ' Romaneo: Comprobar pesos lists the chosen carcasses whose net is outside their article's limits.
+    ' Romaneo of a lot narrowed by the Precinto 1 typed, then by the third check chosen as Sí.
+    <Fact>
+    Public Sub Romaneo_FiltroPorPrecintoYPorCheck()
+        Using b As New Base027
+            Dim id = Lote(b, "W39F", "ES390000041|200|10", "ES390000042|200|10", "ES390000043|200|10")
+            b.Sql("UPDATE MV_PartidasLin SET Precinto1=3901 WHERE Id=" & id & " AND Linea=1")
+            b.Sql("UPDATE MV_PartidasLin SET Check3=1 WHERE Id=" & id & " AND Linea=2")
+            Dim vistos As New List(Of String)
+            b.Dialogos.Acciones("FMatVRomaneo") =
+                Sub(r)
+                    DirectCast(Base027.Ctl(r, "TPrecinto1"), Control).Text = "3901"
+                    For i = 0 To 1
+                        Base027.Clic(Base027.Ctl(r, "TSB_RehacerLista"))
+                        vistos.Add(String.Join(",", Enumerable.Range(0, Vista(r).RowCount).Select(Function(n) Convert.ToString(Vista(r).GetRowCellValue(n, "Crotal")))) & "|" & Texto(r, "LNRegistros"))
+                        DirectCast(Base027.Ctl(r, "TPrecinto1"), Control).Text = ""
+                        DirectCast(Base027.Ctl(r, "CoCheck3"), ComboBox).SelectedIndex = 1
+                    Next
+                    r.Close()
+                End Sub
+            StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
+            Assert.Equal({"ES390000041|1", "ES390000042|1"}, vistos)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Romaneo_ComprobarPesos()
         Using b As New Base027

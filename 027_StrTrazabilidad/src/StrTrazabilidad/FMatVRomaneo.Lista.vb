@@ -25,6 +25,36 @@ Namespace StrTrazabilidad
             f &= q.DimeFiltroSucesivo("L", "MarcaPelo", TMarcaPelo.Text, False, False, ";")
             f &= q.CondicionFechas("L.FechaMatanza", TFechaDesde.Text, TFechaHasta.Text, True, False)
             f &= q.CondicionFechas("L.FechaNacimiento", TFechaNacDesde.Text, TFechaNacHasta.Text, True, False)
+            f &= q.DimeFiltroSucesivo("C", "Empresa", TEmpresa.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("C", "Delegacion", TDelega.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("C", "Ejercicio", TEjercicio.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("C", "Serie", TSerie.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("C", "Numero", TNumero.Text, False, True, ";")
+            f &= q.DimeFiltroSucesivo("C", "Matadero", TMatadero.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("C", "TipoTercero", TTipo.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("L", "CodTerceroUltimaExpl", TGanadero.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("L", "Precinto1", TPrecinto1.Text, False, True, ";")
+            f &= q.DimeFiltroSucesivo("L", "Precinto2", TPrecinto2.Text, False, True, ";")
+            f &= q.DimeFiltroSucesivo("L", "Precinto3", TPrecinto3.Text, False, True, ";")
+            f &= q.DimeFiltroSucesivo("L", "NumeroPelo", TNumeroPelo.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("L", "ResultadoAnalisis", TResultadoAnalisis.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("L", "ClasifInternaT", TClasificacionInternaTeorica.Text, False, False, ";")
+            If IsNumeric(TPartidaDesde.Text) Then f &= " AND L.Id>=" & CInt(TPartidaDesde.Text)
+            If IsNumeric(TPartidaHasta.Text) Then f &= " AND L.Id<=" & CInt(TPartidaHasta.Text)
+            If CoEstado.SelectedIndex >= 0 AndAlso CoEstado.SelectedIndex < 3 Then f &= " AND C.Estado=" & q.PonComillas("PED"(CoEstado.SelectedIndex))
+            If CoTipoPartida.SelectedIndex = 0 Then f &= " AND COALESCE(C.EsMaquila,0)=0"
+            If CoTipoPartida.SelectedIndex = 1 Then f &= " AND C.EsMaquila=1"
+            ' Index 0 lists the lots without the date, 1 those with it, any other all.
+            If CoExportado.SelectedIndex = 0 Or CoExportado.SelectedIndex = 1 Then f &= " AND C.FechaExportacion IS " & If(CoExportado.SelectedIndex = 0, "", "NOT ") & "NULL"
+            If CoAnulacion.SelectedIndex = 0 Or CoAnulacion.SelectedIndex = 1 Then f &= " AND C.FechaAnulacion IS " & If(CoAnulacion.SelectedIndex = 0, "", "NOT ") & "NULL"
+            ' The checks tab: Sí the animals with the line's check, No those without it.
+            For i = 1 To 10
+                Dim Co = DirectCast(GrChecks.Controls("CoCheck" & i), ComboBox)
+                If Co.SelectedIndex = 1 Then f &= " AND L.Check" & i & "=1"
+                If Co.SelectedIndex = 2 Then f &= " AND COALESCE(L.Check" & i & ",0)=0"
+            Next
+            Dim ft As String = StrT.Utilidades.Filtros.DimeFiltro(CoFiltroTerceros.Text)
+            If ft <> "" Then f &= " AND " & ft
             f = f.Trim
             If f.ToUpper.StartsWith("AND ") Then f = f.Substring(4)
             Return f
@@ -36,10 +66,12 @@ Namespace StrTrazabilidad
                 Dim Sql As String = "SELECT L.Id,L.Linea,C.CodTercero,L.OrdenMatanza,L.Crotal,L.CodArticulo,L.Sexo,L.Raza,L.PaisOri,L.PaisCri" &
                                     ",L.FechaMatanza,L.Clasificacion,L.ClasifInterna,L.PesoBruto,L.Tara,L.PesoBruto-L.Tara AS Neto,L.PrecioCompra,L.ImporteCompra,L.IdElem" &
                                     " FROM MV_Partidas C JOIN MV_PartidasLin L ON L.Id=C.Id"
+                If CoFiltroTerceros.Text <> "" Then Sql &= " JOIN " & _ST.Core.Empresa.TablaTerceros & " T ON T.COD_TERCERO=C.CodTercero"
                 Dim w As String = DimeFiltro()
                 If w <> "" Then Sql &= " WHERE " & w
                 Sql &= " ORDER BY L.FechaMatanza,L.OrdenMatanza"
-                Return _StrGrid.RellenaLista(Sql)
+                RellenaLv = _StrGrid.RellenaLista(Sql)
+                LNRegistros.Text = _StrGrid.GridV.RowCount.ToString
             Catch ex As Exception
                 MostrarError(ex, "")
                 Return False
@@ -48,6 +80,20 @@ Namespace StrTrazabilidad
 
         ''' <summary>The list of the filter, on opening and on Rehacer lista.</summary>
         Private Sub FMatVRomaneo_Load(sender As Object, e As EventArgs) Handles Me.Load, TSB_RehacerLista.Click, RehacerListaMenuItem.Click
+            If CoEstado.Items.Count = 0 Then
+                CoEstado.Items.AddRange({"Provisional", "En matanza", "Definitiva", "Todas"}) : CoEstado.SelectedIndex = 3
+                CoExportado.Items.AddRange({"Sin exportar", "Exportadas", "Todas"}) : CoExportado.SelectedIndex = 2
+                CoAnulacion.Items.AddRange({"Normales", "Anuladas", "Todas"}) : CoAnulacion.SelectedIndex = 0
+                CoTipoPartida.Items.AddRange({"Compra", "Maquila", "Todas"}) : CoTipoPartida.SelectedIndex = 2
+                StrT.Utilidades.Filtros.RellenaCombo(CoFiltroTerceros, StrT.Utilidades.Filtros.Tablas.Terceros)
+                ' Each check is captioned by its MatVCheck setting, as on the animal's card; an empty one hides it.
+                For i = 1 To 10
+                    Dim Co = DirectCast(GrChecks.Controls("CoCheck" & i), ComboBox), L = GrChecks.Controls("LCheck" & i)
+                    Co.Items.AddRange({"Todos", "Sí", "No"}) : Co.SelectedIndex = 0
+                    L.Text = _ST.Core.ParametroConfiguracion("MatVCheck" & i)
+                    L.Visible = L.Text <> "" : Co.Visible = L.Visible
+                Next
+            End If
             RellenaLv()
         End Sub
 
