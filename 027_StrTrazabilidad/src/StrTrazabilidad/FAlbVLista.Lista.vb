@@ -37,6 +37,13 @@ Namespace StrTrazabilidad
             f &= q.DimeFiltroSucesivo(TablaCab, "CDPOSTAL", TCodPostal.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "PAIS", TPais.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo(TablaCab, "IdDocControlTte", TDocTte.Text, False, True, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "COD_CADENA", TCodCadena.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "COD_CANAL", TCodCanal.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "TERCERO_INTERNO", TTerceroInterno.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo(TablaCab, "COD_MODIFICACION", TModificados.Text, False, False, ";")
+            If ChModificados.Checked Then f &= " AND " & TablaCab & ".COD_MODIFICACION IS NOT NULL "
+            f &= q.CondicionFechas(TablaCab & ".CIERREPREV", TCierrePrevIni.Text, TCierrePrevFin.Text, True, False)
+            f &= q.CondicionFechas(TablaCab & ".PREPARACIONPREV", TPreparacionPrevIni.Text, TPreparacionPrevFin.Text, True, False)
             If TSerieFra.Text & TNumDefinitivoFra.Text <> "" Then
                 f &= " AND " & TablaCab & ".COD_FACTURA IN (SELECT COD_FACTURA FROM " & TablaFraVCab & " WHERE 1=1" & q.DimeFiltroSucesivo("", "SERIE", TSerieFra.Text, False, False, ";") &
                      q.DimeFiltroSucesivo("", "NUMEROD", TNumDefinitivoFra.Text, False, True, ";") & ")"
