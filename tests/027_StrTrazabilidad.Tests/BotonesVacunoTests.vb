@@ -368,7 +368,7 @@ Public Class BotonesVacunoTests
                     f.Close()
                 End Sub
             StrTrazabilidad.ClMatanzaPorcino.Liquidaciones.PantallaPreciosPrimera(Nothing)
-            Assert.True({"W33F|LW33F,TOTAL"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True({"W33F|LW33F,,TOTAL"}.SequenceEqual(vistos), String.Join(" / ", vistos) & " // " & String.Join(" / ", b.Dialogos.Vistos))
         End Using
     End Sub
 
