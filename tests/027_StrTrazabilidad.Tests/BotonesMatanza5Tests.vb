@@ -125,16 +125,20 @@ Public Class BotonesMatanza5Tests
     End Sub
 
     ' Romaneo: Comprobar pesos lists the chosen carcasses whose net is outside their article's limits.
-    ' Romaneo of a lot narrowed by the Precinto 1 typed, then by the third check chosen as Sí.
+    ' Romaneo of a lot narrowed by the Precinto 1 typed, then by the third check, captioned by its
+    ' setting and shown on its tab, chosen as Sí.
     <Fact>
     Public Sub Romaneo_FiltroPorPrecintoYPorCheck()
         Using b As New Base027
             Dim id = Lote(b, "W39F", "ES390000041|200|10", "ES390000042|200|10", "ES390000043|200|10")
             b.Sql("UPDATE MV_PartidasLin SET Precinto1=3901 WHERE Id=" & id & " AND Linea=1")
             b.Sql("UPDATE MV_PartidasLin SET Check3=1 WHERE Id=" & id & " AND Linea=2")
+            Parametros(b, {"MatVCheck3", "Certificado"})
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FMatVRomaneo") =
                 Sub(r)
+                    DirectCast(Base027.Ctl(r, "TabC"), TabControl).SelectedIndex = 1
+                    vistos.Add(Base027.Ctl(r, "LCheck3").Text & "|" & DirectCast(Base027.Ctl(r, "CoCheck3"), Control).Visible)
                     DirectCast(Base027.Ctl(r, "TPrecinto1"), Control).Text = "3901"
                     For i = 0 To 1
                         Base027.Clic(Base027.Ctl(r, "TSB_RehacerLista"))
@@ -145,7 +149,8 @@ Public Class BotonesMatanza5Tests
                     r.Close()
                 End Sub
             StrTrazabilidad.StrT.Doc.MatV.PantallaRomaneos(Nothing, CInt(id))
-            Assert.Equal({"ES390000041|1", "ES390000042|1"}, vistos)
+            Parametros(b, {"MatVCheck3", Nothing})
+            Assert.Equal({"Certificado|True", "ES390000041|1", "ES390000042|1"}, vistos)
         End Using
     End Sub
 

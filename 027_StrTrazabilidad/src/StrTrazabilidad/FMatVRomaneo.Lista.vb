@@ -91,7 +91,7 @@ Namespace StrTrazabilidad
                     Dim Co = DirectCast(GrChecks.Controls("CoCheck" & i), ComboBox), L = GrChecks.Controls("LCheck" & i)
                     Co.Items.AddRange({"Todos", "Sí", "No"}) : Co.SelectedIndex = 0
                     L.Text = _ST.Core.ParametroConfiguracion("MatVCheck" & i)
-                    L.Visible = L.Text <> "" : Co.Visible = L.Visible
+                    L.Visible = L.Text <> "" : Co.Visible = L.Text <> ""
                 Next
             End If
             RellenaLv()
