@@ -124,7 +124,6 @@ Public Class BotonesMatanza5Tests
         End Using
     End Sub
 
-    ' Romaneo: Comprobar pesos lists the chosen carcasses whose net is outside their article's limits.
     ' Romaneo of a lot narrowed by the Precinto 1 typed, then by the third check, captioned by its
     ' setting and shown on its tab, chosen as Sí.
     <Fact>
@@ -154,6 +153,7 @@ Public Class BotonesMatanza5Tests
         End Using
     End Sub
 
+    ' Romaneo: Comprobar pesos lists the chosen carcasses whose net is outside their article's limits.
     <Fact>
     Public Sub Romaneo_ComprobarPesos()
         Using b As New Base027

@@ -53,13 +53,14 @@ Namespace StrTrazabilidad
                 Case 0 : f &= " AND " & TablaCab & ".FECHA_CIERRE IS NULL "
                 Case 1 : f &= " AND " & TablaCab & ".FECHA_CIERRE IS NOT NULL "
             End Select
-            ' The notes' combos, switched off in the orders list, add no condition there.
-            If CoConformados.Enabled Then
-                Select Case CoConformados.SelectedIndex
-                    Case 0 : f &= " AND (" & TablaCab & ".CH_CONFORMADO=0 OR " & TablaCab & ".CH_CONFORMADO IS NULL) "
-                    Case 1 : f &= " AND " & TablaCab & ".CH_CONFORMADO=1 "
-                End Select
-            End If
+            ' The notes' combos, switched off in the orders list, add no condition there. Conformados
+            ' and Exportados: 0 the notes without the mark, 1 those with it, 2 all.
+            Dim PorMarca = Sub(Co As ComboBox, Campo As String)
+                               If Not Co.Enabled Then Return
+                               If Co.SelectedIndex = 0 Then f &= " AND (" & TablaCab & "." & Campo & "=0 OR " & TablaCab & "." & Campo & " IS NULL) "
+                               If Co.SelectedIndex = 1 Then f &= " AND " & TablaCab & "." & Campo & "=1 "
+                           End Sub
+            PorMarca(CoConformados, "CH_CONFORMADO")
             If CoFacturados.Enabled Then
                 Select Case CoFacturados.SelectedIndex
                     Case 1 : f &= " AND " & TablaCab & ".COD_FACTURA IS NOT NULL "
@@ -67,12 +68,7 @@ Namespace StrTrazabilidad
                     Case 3 : f &= " AND " & TablaCab & ".COD_FACTURA IS NULL "
                 End Select
             End If
-            If CoExportados.Enabled Then
-                Select Case CoExportados.SelectedIndex
-                    Case 0 : f &= " AND (" & TablaCab & ".EXPORTADO=0 OR " & TablaCab & ".EXPORTADO IS NULL) "
-                    Case 1 : f &= " AND " & TablaCab & ".EXPORTADO=1 "
-                End Select
-            End If
+            PorMarca(CoExportados, "EXPORTADO")
             f &= q.CondicionFechas(TablaCab & ".FECHA_PEDIDO", TFPedidoIni.Text, TFPedidoFin.Text, True, False)
             f &= q.CondicionFechas(TablaCab & ".FECHA_ENTREGA", TFEntregaIni.Text, TFEntregaFin.Text, True, False)
             f &= q.CondicionFechas(TablaCab & ".FECHA_CIERRE", TFCierreIni.Text, TFCierreFin.Text, True, False)

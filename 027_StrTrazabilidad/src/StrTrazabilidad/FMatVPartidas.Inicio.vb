@@ -10,15 +10,34 @@ Namespace StrTrazabilidad
         Private Sub FMatVPartidas_Load(sender As Object, e As EventArgs) Handles Me.Load
             _StrGrid = New DorraLor.XtraGridManager(GridControl1, _Sesion.Db, "StrT_MatV_Partidas")
             Dim Listado As New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados, CoLista, CalriRia.__Core.__Herramientas.__Listados.Tipos.MatV, InformesMenuItem, AddressOf CorrigeSqlListado)
-            CoEstado.Items.AddRange({"Provisional", "En matanza", "Definitiva", "Todas"}) : CoEstado.SelectedIndex = 3
-            CoExportado.Items.AddRange({"Sin exportar", "Exportadas", "Todas"}) : CoExportado.SelectedIndex = 2
-            CoAnulacion.Items.AddRange({"Normales", "Anuladas", "Todas"}) : CoAnulacion.SelectedIndex = 0
+            RellenaSituacion(CoEstado, CoExportado, CoAnulacion)
             CoLiqCompr.Items.AddRange({"Sin liquidar", "Liquidadas", "Todas"}) : CoLiqCompr.SelectedIndex = 2
             CoLiqMaquila.Items.AddRange({"Sin liquidar", "Liquidadas", "Todas"}) : CoLiqMaquila.SelectedIndex = 2
             CoMaquila.Items.AddRange({"Sin maquila", "Maquila", "Todas"}) : CoMaquila.SelectedIndex = 2
             RellenaLista()
             _FormCargado = True
         End Sub
+
+        ''' <summary>The lot-state choices, shared with the romaneo's filter: all states, all exports, the lots not annulled.</summary>
+        Friend Shared Sub RellenaSituacion(Estado As ComboBox, Exportado As ComboBox, Anulacion As ComboBox)
+            Estado.Items.AddRange({"Provisional", "En matanza", "Definitiva", "Todas"}) : Estado.SelectedIndex = 3
+            Exportado.Items.AddRange({"Sin exportar", "Exportadas", "Todas"}) : Exportado.SelectedIndex = 2
+            Anulacion.Items.AddRange({"Normales", "Anuladas", "Todas"}) : Anulacion.SelectedIndex = 0
+        End Sub
+
+        ''' <summary>The condition on the lot (MV_Partidas C) of its state, export, annulment and maquila choices.</summary>
+        Friend Shared Function CondicionSituacion(Estado As ComboBox, Exportado As ComboBox, Anulacion As ComboBox, Maquila As ComboBox) As String
+            Dim f As String = ""
+            If Estado.SelectedIndex >= 0 AndAlso Estado.SelectedIndex < 3 Then f &= " AND C.Estado=" & _Sesion.Db.SQL.PonComillas("PED"(Estado.SelectedIndex))
+            If Maquila.SelectedIndex = 0 Then f &= " AND COALESCE(C.EsMaquila,0)=0"
+            If Maquila.SelectedIndex = 1 Then f &= " AND C.EsMaquila=1"
+            Return f & PorFecha(Exportado, "FechaExportacion") & PorFecha(Anulacion, "FechaAnulacion")
+        End Function
+
+        ''' <summary>Index 0 lists the lots without the date, 1 those with it, any other all.</summary>
+        Private Shared Function PorFecha(Co As ComboBox, Campo As String) As String
+            Return If(Co.SelectedIndex = 0, " AND C." & Campo & " IS NULL", If(Co.SelectedIndex = 1, " AND C." & Campo & " IS NOT NULL", ""))
+        End Function
 
         Private Function RellenaLista() As Boolean
             Try
@@ -40,16 +59,8 @@ Namespace StrTrazabilidad
                 Filtro &= q.DimeFiltroSucesivo("C", "EntradorCodigo", TEntradorCodigo.Text)
                 Filtro &= q.DimeFiltroSucesivo("C", "EntradorCentro", TEntradorCentro.Text)
                 Filtro &= q.DimeFiltroSucesivo("C", "Numero", TNumero.Text, False, True) & q.DimeFiltroSucesivo("C", "Id", TId.Text, False, True)
-                If CoEstado.SelectedIndex >= 0 AndAlso CoEstado.SelectedIndex < 3 Then Filtro &= " AND C.Estado=" & q.PonComillas("PED"(CoEstado.SelectedIndex))
-                If CoMaquila.SelectedIndex = 0 Then Filtro &= " AND COALESCE(C.EsMaquila,0)=0"
-                If CoMaquila.SelectedIndex = 1 Then Filtro &= " AND C.EsMaquila=1"
-                ' Index 0 lists the lots without the date, 1 those with it, any other all.
-                Dim PorFecha = Sub(Co As ComboBox, Campo As String)
-                                   If Co.SelectedIndex = 0 Then Filtro &= " AND C." & Campo & " IS NULL"
-                                   If Co.SelectedIndex = 1 Then Filtro &= " AND C." & Campo & " IS NOT NULL"
-                               End Sub
-                PorFecha(CoExportado, "FechaExportacion") : PorFecha(CoAnulacion, "FechaAnulacion")
-                PorFecha(CoLiqCompr, "FechaLiquidacionC") : PorFecha(CoLiqMaquila, "FechaLiquidacion")
+                Filtro &= CondicionSituacion(CoEstado, CoExportado, CoAnulacion, CoMaquila)
+                Filtro &= PorFecha(CoLiqCompr, "FechaLiquidacionC") & PorFecha(CoLiqMaquila, "FechaLiquidacion")
                 _UltimoFiltro = Filtro
                 ' The listing chosen in CoLista, else the lots with their animals.
                 Dim Sql As String = SqlListado(Filtro)

@@ -41,12 +41,7 @@ Namespace StrTrazabilidad
             f &= q.DimeFiltroSucesivo("L", "ClasifInternaT", TClasificacionInternaTeorica.Text, False, False, ";")
             If IsNumeric(TPartidaDesde.Text) Then f &= " AND L.Id>=" & CInt(TPartidaDesde.Text)
             If IsNumeric(TPartidaHasta.Text) Then f &= " AND L.Id<=" & CInt(TPartidaHasta.Text)
-            If CoEstado.SelectedIndex >= 0 AndAlso CoEstado.SelectedIndex < 3 Then f &= " AND C.Estado=" & q.PonComillas("PED"(CoEstado.SelectedIndex))
-            If CoTipoPartida.SelectedIndex = 0 Then f &= " AND COALESCE(C.EsMaquila,0)=0"
-            If CoTipoPartida.SelectedIndex = 1 Then f &= " AND C.EsMaquila=1"
-            ' Index 0 lists the lots without the date, 1 those with it, any other all.
-            If CoExportado.SelectedIndex = 0 Or CoExportado.SelectedIndex = 1 Then f &= " AND C.FechaExportacion IS " & If(CoExportado.SelectedIndex = 0, "", "NOT ") & "NULL"
-            If CoAnulacion.SelectedIndex = 0 Or CoAnulacion.SelectedIndex = 1 Then f &= " AND C.FechaAnulacion IS " & If(CoAnulacion.SelectedIndex = 0, "", "NOT ") & "NULL"
+            f &= FMatVPartidas.CondicionSituacion(CoEstado, CoExportado, CoAnulacion, CoTipoPartida)
             ' The checks tab: Sí the animals with the line's check, No those without it.
             For i = 1 To 10
                 Dim Co = DirectCast(GrChecks.Controls("CoCheck" & i), ComboBox)
@@ -81,9 +76,7 @@ Namespace StrTrazabilidad
         ''' <summary>The list of the filter, on opening and on Rehacer lista.</summary>
         Private Sub FMatVRomaneo_Load(sender As Object, e As EventArgs) Handles Me.Load, TSB_RehacerLista.Click, RehacerListaMenuItem.Click
             If CoEstado.Items.Count = 0 Then
-                CoEstado.Items.AddRange({"Provisional", "En matanza", "Definitiva", "Todas"}) : CoEstado.SelectedIndex = 3
-                CoExportado.Items.AddRange({"Sin exportar", "Exportadas", "Todas"}) : CoExportado.SelectedIndex = 2
-                CoAnulacion.Items.AddRange({"Normales", "Anuladas", "Todas"}) : CoAnulacion.SelectedIndex = 0
+                FMatVPartidas.RellenaSituacion(CoEstado, CoExportado, CoAnulacion)
                 CoTipoPartida.Items.AddRange({"Compra", "Maquila", "Todas"}) : CoTipoPartida.SelectedIndex = 2
                 StrT.Utilidades.Filtros.RellenaCombo(CoFiltroTerceros, StrT.Utilidades.Filtros.Tablas.Terceros)
                 ' Each check is captioned by its MatVCheck setting, as on the animal's card; an empty one hides it.
