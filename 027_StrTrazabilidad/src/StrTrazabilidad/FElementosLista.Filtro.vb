@@ -45,6 +45,27 @@ Namespace StrTrazabilidad
             f &= q.DimeFiltroSucesivo("P", "PAIS_CRIANZA", TPaisCri.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo("P", "PAIS_SACRIFICIO", TPaisMat.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo("P", "PAIS_DESPIECE", TPaisDes.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "FAMILIA", TFamilia.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "UsuCrea", TUsuario.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "COD_PERSONAL", TOperario.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "SERIE_PR", TSeriePr.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "SERIEPRORIGEN", TSeriePrOrigen.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "SeriePrDestino", TSeriePrDestino.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "despiece", TDespiece.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "PartidaT", TPartidaT.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "TipoTrOri", TOrigenTipoTransf.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "ProcesoOri", TOrigenProceso.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "TipoTrDes", TDestinoTipoTransf.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "ProcesoDes", TDestinoProceso.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "CodArticuloCaja", TCodArticuloCaja.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "CodArticuloPalet", TCodArticuloPalet.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "Origen", CoOrigen.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "Destino", CoDestino.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "OrigenDetalle", CoOrigenDetalle.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "DestinoDetalle", CoDestinoDetalle.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "Estado", CoEstado.Text, False, False, ";")
+            ' The article type is the article's, so the condition stays on P whatever the query joins.
+            If TTipoArticulo.Text <> "" Then f &= " AND P.COD_ARTICULO IN (SELECT COD_ARTICULO FROM " & q.ColocarPrefijoTabla("ARTICULOS") & " WHERE 1=1" & q.DimeFiltroSucesivo("", "TIPO_ARTICULO", TTipoArticulo.Text, False, False, ";") & ")"
             ' A sublot lies between the first and last sublot its entry into transformation recorded.
             If TSublote.Text <> "" Then f &= " AND " & q.A_Numero(Val(TSublote.Text)) & " BETWEEN P.SubloteIni AND P.SubloteFin"
             If TPuesto.Text <> "" Then f &= " AND P.ID LIKE " & q.PonComillas(TPuesto.Text & "%")
@@ -54,6 +75,19 @@ Namespace StrTrazabilidad
             f &= q.CondicionFechas("P.FechaVenta", TFechaVentaDesde.Text, TFechaVentaHasta.Text, True, False)
             f &= q.CondicionFechas("P.FECHA_CAD", TFCadDesde.Text, TFCadHasta.Text, True, False)
             f &= q.CondicionFechas("P.FECHACREA", TFechaCreacionDesde.Text, TFechaCreacionHasta.Text, True, False)
+            f &= q.CondicionFechas("P.FECHA_MATANZA", TFechaMatanzaDesde.Text, TFechaMatanzaHasta.Text, True, False)
+            f &= q.CondicionFechas("P.Fecha_PREF", TFPrefDesde.Text, TFPrefHasta.Text, True, False)
+            f &= q.CondicionFechas("P.FECHA_UBICA", TFechaUbicaDesde.Text, TFechaUbicaHasta.Text, True, False)
+            Select Case CoSituacion.Text
+                Case "Provisional" : f &= " AND P.Provisional=1"
+                Case "Definitivos" : f &= " AND ISNULL(P.Provisional,0)=0"
+            End Select
+            If CoBloqueado.Text = "Si" Then f &= " AND P.FechaBloqueo IS NOT NULL"
+            If CoBloqueado.Text = "No" Then f &= " AND P.FechaBloqueo IS NULL"
+            If CoPrecios.Text = "Sin precio coste" Then f &= " AND ISNULL(P.PRECIO_COMPRA,0)=0"
+            If CoPrecios.Text = "Sin precio venta" Then f &= " AND ISNULL(P.PrecioVenta,0)=0"
+            If CoFinalizado.Text = "Pte.Finalizar" Then f &= " AND ISNULL(P.CH_FINALIZADO,0)=0"
+            If CoFinalizado.Text = "Finalizados" Then f &= " AND P.CH_FINALIZADO=1"
             If RaUbicaRecepcion.Checked Then
                 f &= " AND P.Destino IS NULL AND P.FECHA_ENTRADA IS NULL"
             ElseIf RaUbicaTransf.Checked Then
