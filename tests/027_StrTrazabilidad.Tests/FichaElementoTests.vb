@@ -59,21 +59,21 @@ Public Class FichaElementoTests
 
     ' The list of all elements opens on Situación Definitivos, without the provisional IdElem, and
     ' Todos brings it back; then each box or choice alone narrows it: the purchase lot (Partida
-    ' compra), the country of birth (Países › Nacido), the family, Bloqueado Si, Sin precio coste
-    ' and a slaughter date range.
+    ' compra), the country of birth (Países › Nacido), the family, Bloqueado Si, Sin precio coste,
+    ' Congelado (stored as C) and a slaughter date range.
     <Fact>
     Public Sub Lista_PorPartidaPaisFamiliaBloqueoPrecioYMatanza_SinProvisionalesAlAbrir()
         Using b As New Base027
             Datos(b)
             b.Sql("UPDATE ELEM_RECEPCION SET Partida='W3P', Provisional=1 WHERE ID='" & IdElem & "'")
-            b.Sql("UPDATE ELEM_RECEPCION SET PAIS_ORIGEN='W3', FAMILIA='W3FA', FechaBloqueo='2026-12-16 09:00:00', PRECIO_COMPRA=2.5, FECHA_MATANZA='2026-12-10 08:00:00' WHERE ID='" & IdOrigen & "'")
+            b.Sql("UPDATE ELEM_RECEPCION SET PAIS_ORIGEN='W3', FAMILIA='W3FA', Estado='C', FechaBloqueo='2026-12-16 09:00:00', PRECIO_COMPRA=2.5, FECHA_MATANZA='2026-12-10 08:00:00' WHERE ID='" & IdOrigen & "'")
             Dim matanza = New Date(2026, 12, 10).ToShortDateString
             Dim vistos As New List(Of String)
             b.Dialogos.Acciones("FElementosLista") = Sub(l)
                                                          Base027.Llamar(l, "FElementosLista_Activated", l, EventArgs.Empty)
                                                          ' Each step: its boxes, the value typed or chosen, and the value they go back to.
                                                          For Each paso In {({"", "", ""}), ({"CoSituacion", "Todos", "Todos"}), ({"TPartida", "W3P", ""}), ({"TPaisOri", "W3", ""}), ({"TFamilia", "W3FA", ""}),
-                                                                           ({"CoBloqueado", "Si", "Todos"}), ({"CoPrecios", "Sin precio coste", "Todos"}), ({"TFechaMatanzaDesde,TFechaMatanzaHasta", matanza, ""})}
+                                                                           ({"CoBloqueado", "Si", "Todos"}), ({"CoPrecios", "Sin precio coste", "Todos"}), ({"CoEstado", "Congelado", ""}), ({"TFechaMatanzaDesde,TFechaMatanzaHasta", matanza, ""})}
                                                              Dim cajas = paso(0).Split({","c}, StringSplitOptions.RemoveEmptyEntries)
                                                              For Each c In cajas : Ctrl(l, c).Text = paso(1) : Next
                                                              Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
@@ -84,7 +84,7 @@ Public Class FichaElementoTests
                                                          l.Close()
                                                      End Sub
             StrTrazabilidad.StrT.Doc.Elementos.PantallaLista(Nothing, StrTrazabilidad.FElementosLista.tiposRegistros.Todos)
-            Assert.Equal({IdOrigen, IdOrigen & "," & IdElem, IdElem, IdOrigen, IdOrigen, IdOrigen, IdElem, IdOrigen}, vistos)
+            Assert.Equal({IdOrigen, IdOrigen & "," & IdElem, IdElem, IdOrigen, IdOrigen, IdOrigen, IdElem, IdOrigen, IdOrigen}, vistos)
         End Using
     End Sub
 

@@ -63,7 +63,7 @@ Namespace StrTrazabilidad
             f &= q.DimeFiltroSucesivo("P", "Destino", CoDestino.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo("P", "OrigenDetalle", CoOrigenDetalle.Text, False, False, ";")
             f &= q.DimeFiltroSucesivo("P", "DestinoDetalle", CoDestinoDetalle.Text, False, False, ";")
-            f &= q.DimeFiltroSucesivo("P", "Estado", CoEstado.Text, False, False, ";")
+            f &= q.DimeFiltroSucesivo("P", "Estado", Strings.Left(CoEstado.Text, 1), False, False, ";")
             ' The article type is the article's, so the condition stays on P whatever the query joins.
             If TTipoArticulo.Text <> "" Then f &= " AND P.COD_ARTICULO IN (SELECT COD_ARTICULO FROM " & q.ColocarPrefijoTabla("ARTICULOS") & " WHERE 1=1" & q.DimeFiltroSucesivo("", "TIPO_ARTICULO", TTipoArticulo.Text, False, False, ";") & ")"
             ' A sublot lies between the first and last sublot its entry into transformation recorded.
