@@ -128,6 +128,8 @@ Public Class FMain
                     LInfo.Text = "Falló la conexión" : LConexion.Text = ""
                 End If
                 Cursor.Current = Cursors.Default
+            Else
+                NuevaConexion.Dispose()
             End If
         Catch ex As Exception
             ' The exception skips the reset in the Try block, so the cursor is restored here.
@@ -385,7 +387,7 @@ Salida:
     Private Sub BSqlManager_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BSqlManager.Click
         Try
             Dim Frm As New FSQLManager
-            Frm.ShowDialog()
+            Frm.ShowDialog() : Frm.Dispose()
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
         End Try
