@@ -111,8 +111,8 @@ Friend Class FSchema
                 Return False
             End If
 
-            ' The header counts every row in the table, including any DTPROPERTIES or SYSDIAGRAMS
-            ' rows skipped below.
+            ' The header first counts every row in the table, and is set after the loop to the
+            ' tables actually added.
             N = N.Nodes.Add("Tablas (" & Format(Vista.Table.Rows.Count, "") & ")")
             N.Tag = "RAIZ_TABLAS"
             For Each RowTabla In Vista
@@ -135,6 +135,7 @@ Friend Class FSchema
                 N1.Nodes.Add("~CAMPOS")
                 I += 1
             Next
+            N.Text = "Tablas (" & Format(I, "") & ")"
 
             Return True
 
@@ -273,7 +274,7 @@ Friend Class FSchema
 
 
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
 
     End Function
@@ -349,6 +350,9 @@ Friend Class FSchema
                     Campo = e.Node.Text
                     ' A field node's parent is always its table node.
                     Tabla = e.Node.Parent.Text
+                    If InStr(Tabla, " ") > 0 Then
+                        Tabla = """" & Tabla & """"
+                    End If
                     DT = StrDB.DataTable("SELECT * FROM " & Tabla, Nothing, "Table", False)
 
                     pa = DimePropiedadesCampo(DT.Columns(Campo))
@@ -395,6 +399,7 @@ Friend Class FSchema
             DT = StrDB.DataTable("SELECT * FROM " & Tabla, Nothing, "Table", False)
 
             pa = DimePropiedadesTabla(DT)
+            L1.Items.Clear()
 
             For I = 0 To pa.Length - 1
                 If IsNothing(pa(I)) = False Then
@@ -485,7 +490,7 @@ Salir:
             Tabla = TV.SelectedNode.Text
             Dim DG As New SW.FGrDatos
             If Tabla <> "" Then
-                DG.MostrarLista(StrDB, "SELECT * FROM " & Tabla, Tabla, True, False, False, False, False, Nothing)
+                DG.MostrarLista(StrDB, "SELECT * FROM " & If(InStr(Tabla, " ") > 0, """" & Tabla & """", Tabla), Tabla, True, False, False, False, False, Nothing)
             End If
 
 

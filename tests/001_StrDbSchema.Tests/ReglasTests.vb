@@ -46,7 +46,7 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
-    Public Sub Esquema_CuentaPeroNoMuestraLosDiagramasYDaLasPropiedadesDeLaTabla()
+    Public Sub Esquema_NoCuentaNiMuestraLosDiagramasYDaLasPropiedadesDeLaTabla()
         Dim db = DbArticulos()
         db.EjecutarSql("CREATE TABLE sysdiagrams (name varchar(128))")
         Using f = Principal(db)
@@ -62,7 +62,7 @@ Public Class ReglasTests
                                   s.Close()
                               End Sub)
             Menu(f, "Visualizar estructura de la BBDD").PerformClick()
-            Assert.Equal({"Tablas (3)", "ARTICULOS", "TB_DESCRIP_ARTICULOS"}, nodos)
+            Assert.Equal({"Tablas (2)", "ARTICULOS", "TB_DESCRIP_ARTICULOS"}, nodos)
             Assert.Contains("NUMERO_FILAS=3", propiedades)
         End Using
     End Sub
