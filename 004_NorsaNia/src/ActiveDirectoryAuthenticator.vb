@@ -9,32 +9,37 @@ Public Class ActiveDirectoryAuthenticator
         ' Cleared first so the caller never keeps an earlier office when the account is missing or
         ' has no office set.
         empleadoAD = ""
-        Dim EntradaDirectorio As New DirectoryEntry("LDAP://" & dominio, usuario, password)
-        Dim BuscarDirectorio As New DirectorySearcher(EntradaDirectorio)
-        ' Escaped so wildcards or parentheses in the name cannot widen the filter.
-        BuscarDirectorio.Filter = "(SAMAccountName=" & EscaparFiltroLdap(usuario) & ")"
-
-        ' The bind with these credentials happens here; a rejected password throws rather than
-        ' returning False.
-        Dim Resultado As SearchResult = BuscarDirectorio.FindOne
-
-        If Resultado Is Nothing Then
+        If String.IsNullOrEmpty(password) Then
             Return False
-        Else
-
-            ' Any failure reading the office still reports the account as found.
-            Try
-
-                If Resultado.Properties("physicaldeliveryofficename").Count > 0 Then
-                    empleadoAD = Resultado.Properties("physicaldeliveryofficename")(0)
-                End If
-
-            Catch ex As Exception
-
-            End Try
-
-            Return True
         End If
+        Using EntradaDirectorio As New DirectoryEntry("LDAP://" & dominio, usuario, password)
+            Using BuscarDirectorio As New DirectorySearcher(EntradaDirectorio)
+                ' Escaped so wildcards or parentheses in the name cannot widen the filter.
+                BuscarDirectorio.Filter = "(SAMAccountName=" & EscaparFiltroLdap(usuario) & ")"
+
+                ' The bind with these credentials happens here; a rejected password throws rather
+                ' than returning False.
+                Dim Resultado As SearchResult = BuscarDirectorio.FindOne
+
+                If Resultado Is Nothing Then
+                    Return False
+                Else
+
+                    ' Any failure reading the office still reports the account as found.
+                    Try
+
+                        If Resultado.Properties("physicaldeliveryofficename").Count > 0 Then
+                            empleadoAD = Resultado.Properties("physicaldeliveryofficename")(0)
+                        End If
+
+                    Catch ex As Exception
+
+                    End Try
+
+                    Return True
+                End If
+            End Using
+        End Using
 
     End Function
 
