@@ -102,7 +102,7 @@ Partial Public Class FMaestro
 
             Dim strcomentario = "En propiedades del maestro, indique el maestro asociado al informe:" & vbCrLf &
                     Z_Maestro.NombreMaestro & "  ... para un informe de un registro de " & nombreSingular & vbCrLf &
-                    "Lista:" & Z_Maestro.NombreMaestro & "  ... para un informe de una lista de " & Z_Maestro.NombreMaestro
+                    "Lista:" & Z_Maestro.NombreMaestro & "  ... para un informe de una lista de " & nombreMaestro
             If Not RefreshFlag Then
                 ' The explanation is shown before report setup opens, so it is read before the
                 ' setup window appears.
