@@ -462,10 +462,11 @@ Public Class WorkflowManager
                 ' built.
                 If idRun = 0 Then Throw New Exception("El WF no tiene registro. IdRun=0")
 
-                Dim frm As New System.Windows.Forms.Form
-                Dim dibu = New __WF_Dibujo(Me, frm, idRun, idWf, 0, "", __WF_Run.Estados.Todos)
-                ' The form is shown modally, so the handler returns only after it is closed.
-                frm.ShowDialog()
+                Using frm As New System.Windows.Forms.Form
+                    Dim dibu = New __WF_Dibujo(Me, frm, idRun, idWf, 0, "", __WF_Run.Estados.Todos)
+                    ' The form is shown modally, so the handler returns only after it is closed.
+                    frm.ShowDialog()
+                End Using
             End If
 
 
