@@ -51,6 +51,13 @@ Partial Public Class __Maestro
       End If
 
       ' This branch queries through CalculaDT and does not use the DT cache.
+      If Me.RlsCondicion <> "" Then
+        If condicion <> "" Then
+          condicion = "(" & condicion & ") AND (" & Me.RlsCondicion & ")"
+        Else
+          condicion = Me.RlsCondicion
+        End If
+      End If
       Return CalculaDT(CamposSelect, Tabla, condicion, , orden)
     End If
 
@@ -70,6 +77,13 @@ Partial Public Class __Maestro
       Dim consulta As String
       Campos = _ReemplazaCamposMaestro(Campos)
       _ReemplazarCamposMaestro(Condicion, Orden)
+      If Me.RlsCondicion <> "" Then
+        If Condicion <> "" Then
+          Condicion = "(" & Condicion & ") AND (" & ReemplazaVariablesSql(Me.RlsCondicion) & ")"
+        Else
+          Condicion = ReemplazaVariablesSql(Me.RlsCondicion)
+        End If
+      End If
       If Campos = "" Then
         Campos = "*"
       End If

@@ -429,8 +429,11 @@ Partial Public Class __Maestro
         If CampoCodigo = "" Then Return ""
 
         ' Sorted descending by code, the first row holds the highest existing code within the
-        ' filter.
-        Dim dt As DataTable = DataTable_CodigoNombre(Filtro, "{CampoCodigo} DESC", False, "")
+        ' filter. The row-level condition is left out: the new code must follow every record,
+        ' including those this user does not see.
+        Dim orden As String = "{CampoCodigo} DESC"
+        _ReemplazarCamposMaestro(Filtro, orden)
+        Dim dt As DataTable = CalculaDT(String.Join(",", CamposCodigo), Tabla, Filtro, , orden)
 
         If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
             Dim row As DataRow = dt.Rows(0)
