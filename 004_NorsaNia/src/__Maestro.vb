@@ -645,6 +645,7 @@ Partial Public Class __Maestro
                         If eliminarCamposCodigo Then
                             campos = campos.Array_RemoveAt(j)
                             valores = valores.Array_RemoveAt(j)
+                            valoresSql = valoresSql.Array_RemoveAt(j)
                         End If
 
                         Exit For
