@@ -65,18 +65,23 @@ Public Class __WF_Dibujo
         _dtRuns = Nothing
 
         ' With no workflow given, the IdRun setter is used so the workflow id is loaded from the
-        ' run, the finished flag is refreshed and IdRunAsignado is raised. Otherwise only the
-        ' field is set: the given workflow id is kept and no event fires.
+        ' run, the finished flag is refreshed and IdRunAsignado is raised. Otherwise the run
+        ' fields are set here: the given workflow id is kept and no event fires.
         If _IdWF = 0 And idRun_ <> 0 Then
             IdRun = idRun_
         Else
+            _idStep = 0
+            _idRunStep = 0
             _idRun = idRun_
+            _runFinalizado = _idRun <> 0 AndAlso _wf.WF_Run.RunFinalizado(_idRun)
+            OpcionesMenu()
         End If
 
-        ' A record without a run shows its first run by start date. If there is none, IdRun is
-        ' still set through the setter, with 0.
+        ' A record without a run shows its first run by start date. If there is none, the run
+        ' stays 0.
         If HayRegistro AndAlso _idRun = 0 Then
-            IdRun = DimePrimerIdRun()
+            Dim primerIdRun = DimePrimerIdRun()
+            If primerIdRun <> 0 Then IdRun = primerIdRun
         End If
 
         GeneraControlesDibujo()
@@ -264,6 +269,11 @@ Public Class __WF_Dibujo
         Try
             ' Every call rebuilds the container from scratch, removing the earlier picture box and
             ' buttons.
+            If _p IsNot Nothing Then
+                For i = _ctrContenedor.Controls.Count - 1 To 0 Step -1
+                    _ctrContenedor.Controls(i).Dispose()
+                Next
+            End If
             If _ctrContenedor.Controls.Count > 0 Then _ctrContenedor.Controls.Clear()
 
             _p = New PictureBox
@@ -731,6 +741,7 @@ Public Class __WF_Dibujo
                 If _contextMenuStep IsNot Nothing Then
                     RemoveHandler _contextMenuStep.Opening, AddressOf ContextMenu_Opening
                     _contextMenuStep.Items.Clear()
+                    _contextMenuStep.Dispose()
                     _contextMenuStep = Nothing
                 End If
 
@@ -739,6 +750,7 @@ Public Class __WF_Dibujo
                 RemoveHandler _p.MouseDown, AddressOf PictWF_MouseDown
 
                 _ctrContenedor.Controls.Remove(_p)
+                _p.Dispose()
             Catch ex As Exception
 
             End Try
