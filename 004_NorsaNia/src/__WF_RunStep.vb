@@ -58,14 +58,15 @@ Public Class __WF_RunStep
                 End If
             Next
 
-            EjecutarTareasAutomaticas(maestro)
+            If Not EjecutarTareasAutomaticas(maestro) Then Return False
 
-            ' False only when CrearTarea returned 0 for a child whose parents were all finished.
+            ' False when CrearTarea returned 0 for a child whose parents were all finished, or when
+            ' running the due automatic tasks failed.
             If nTareasNoCreas = 0 Then Return True Else Return False
         Else
 
             ' With a forced child, only that branch is created and the parent check is skipped.
-            ' This call lets CrearTarea run the child at once if it is automatic.
+            ' This call lets CrearTarea run the child at once if it is automatic and has no wait hours.
             Dim idRunStepHijo As Integer = CrearTarea(idRun, idStepHijoForzado, idRunStep, False, maestro)
             If idRunStepHijo = 0 Then Return False Else Return True
         End If
@@ -155,9 +156,9 @@ Public Class __WF_RunStep
         Dim idRunStepCreado As Integer = CInt(idRunStep)
 
         If Not omitirEjecutarAutomaticas Then
-            ' Automatic tasks run immediately when created, unless the caller will run them
-            ' together afterwards.
-            If EsAutomatico(idRunStepCreado) Then
+            ' Automatic tasks with no wait hours run immediately when created, unless the caller
+            ' will run them together afterwards. The rest run once due.
+            If horasEspera = 0 AndAlso EsAutomatico(idRunStepCreado) Then
                 EjecutarTarea(idRunStepCreado, maestro)
             End If
         End If
@@ -225,6 +226,7 @@ Public Class __WF_RunStep
 
         For Each dr As DataRow In dt.Rows
             Dim idRunStep As Integer = Database.A_Integer(dr(0))
+            If Ejecutado(idRunStep) Then Continue For
             Try
                 If EjecutarTarea(idRunStep, maestro) Then
                     nTareasOK += 1
