@@ -21,7 +21,7 @@ Public Class FListaMensajes
         Dim texto As String = TextoLineas()
         ' An empty path writes Log.txt in the application folder.
         If archivo = "" Then archivo = My.Application.Info.DirectoryPath & "\Log.txt"
-        If SL.Sistema.Archivo.GrabarTexto(archivo, texto, True, System.Text.Encoding.UTF7) Then
+        If SL.Sistema.Archivo.GrabarTexto(archivo, texto, True, System.Text.Encoding.UTF8) Then
             ' Trimming runs only after a successful write; zero or less leaves the file untouched.
             If numeroMaximoCaracteres > 0 Then
                 SL.Sistema.Archivo.Recortar(archivo, numeroMaximoCaracteres, True)
