@@ -171,15 +171,16 @@ Friend Class FInsertarRegistros
 
             'Permitimos selección múltiple
             If tabla <> "" Then
-                Dim f As New FTablasYCampos(Me._db, FTablasYCampos.tiposSeleccion.campos, True, tabla)
+                Using f As New FTablasYCampos(Me._db, FTablasYCampos.tiposSeleccion.campos, True, tabla)
 
-                If (f.ShowDialog()) = Windows.Forms.DialogResult.OK Then
-                    Dim sel As String = f.SeleccionPuntoYComa
+                    If (f.ShowDialog()) = Windows.Forms.DialogResult.OK Then
+                        Dim sel As String = f.SeleccionPuntoYComa
 
-                    ' The field list is split on commas, so the picker's semicolons are converted.
-                    sel = sel.Replace(";", ",")
-                    TCampos.Text = sel
-                End If
+                        ' The field list is split on commas, so the picker's semicolons are converted.
+                        sel = sel.Replace(";", ",")
+                        TCampos.Text = sel
+                    End If
+                End Using
             End If
         Catch ex As Exception
             Util.MostrarError(ex, "")
@@ -190,14 +191,15 @@ Friend Class FInsertarRegistros
     Private Sub BTabla_Click(sender As Object, e As EventArgs) Handles BTabla.Click
         Try
             'Pasamos db
-            Dim f As New FTablasYCampos(Me._db, FTablasYCampos.tiposSeleccion.tablas, False, "")
+            Using f As New FTablasYCampos(Me._db, FTablasYCampos.tiposSeleccion.tablas, False, "")
 
-            If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Dim s As String = f.Seleccion
+                If f.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    Dim s As String = f.Seleccion
 
-                TTabla.Text = s
+                    TTabla.Text = s
 
-            End If
+                End If
+            End Using
 
         Catch ex As Exception
             Util.MostrarError(ex, "")
