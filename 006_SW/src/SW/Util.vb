@@ -390,7 +390,7 @@ Public Class Util
             ' Anything containing "://" is treated as a web address before the disk is checked, so
             ' it never reaches the extension cases.
             If (InStr(archivo, "://") > 0) Then 'puede ser un url, una dirección WEB
-                controlContenedor.Controls.Clear()
+                VaciarContenedor(controlContenedor)
                 Dim webLeer As New Windows.Forms.WebBrowser()
                 controlContenedor.Controls.Add(webLeer)
                 webLeer.Dock = Windows.Forms.DockStyle.Fill
@@ -405,11 +405,13 @@ Public Class Util
                     Case ".JPG", ".PNG", ".BMP", ".GIF", ".JPEG" 'permitidos en devexpress    TIFF 
                         If (True) Then
                             ' foto
-                            controlContenedor.Controls.Clear()
+                            VaciarContenedor(controlContenedor)
                             Dim foto As New DevExpress.XtraEditors.PictureEdit()
                             controlContenedor.Controls.Add(foto)
                             foto.Dock = Windows.Forms.DockStyle.Fill
-                            foto.Image = Bitmap.FromFile(archivo)
+                            Using imagenArchivo As Image = Bitmap.FromFile(archivo)
+                                foto.Image = New Bitmap(imagenArchivo)
+                            End Using
                             foto.Properties.ShowMenu = True
                             foto.Properties.ShowZoomSubMenu = DevExpress.Utils.DefaultBoolean.True
                             foto.Properties.ShowScrollBars = True
@@ -434,7 +436,7 @@ Public Class Util
                             Else
                                 entornoNuevo = True
                                 sPdf = New StrPdfViewer
-                                controlContenedor.Controls.Clear()
+                                VaciarContenedor(controlContenedor)
                                 controlContenedor.Controls.Add(sPdf)
                                 sPdf.Dock = Windows.Forms.DockStyle.Fill
                                 esPrimerArchivo = True
@@ -458,7 +460,7 @@ Public Class Util
                     Case ".TXT"
                         If True Then
                             'texto
-                            controlContenedor.Controls.Clear()
+                            VaciarContenedor(controlContenedor)
                             Dim mEdit As New DevExpress.XtraEditors.MemoEdit()
                             controlContenedor.Controls.Add(mEdit)
                             mEdit.Dock = Windows.Forms.DockStyle.Fill
@@ -476,7 +478,7 @@ Public Class Util
                     Case Else
                         ' Existing files with any other extension get a label naming the extension
                         ' and path.
-                        controlContenedor.Controls.Clear()
+                        VaciarContenedor(controlContenedor)
                         Dim lbl As New DevExpress.XtraEditors.LabelControl
                         lbl.Text = "Vista previa no soportada para archivos " & extension & vbCrLf & archivo
                         lbl.Top = 30
@@ -489,7 +491,7 @@ Public Class Util
 
             ' Reached only when the path is not an existing file. The URL case and every extension
             ' case return earlier.
-            controlContenedor.Controls.Clear()
+            VaciarContenedor(controlContenedor)
             Dim lbl2 As New DevExpress.XtraEditors.LabelControl
             lbl2.Text = "Archivo no encontrado" & vbCrLf & archivo
             lbl2.Top = 30
@@ -502,6 +504,20 @@ Public Class Util
             Return Nothing
         End Try
     End Function
+
+    Private Shared Sub VaciarContenedor(controlContenedor As Windows.Forms.Control)
+        For i As Integer = controlContenedor.Controls.Count - 1 To 0 Step -1
+            Dim c As Windows.Forms.Control = controlContenedor.Controls(i)
+            If (TypeOf c Is DevExpress.XtraEditors.PictureEdit) Then
+                Dim pe As DevExpress.XtraEditors.PictureEdit = CType(c, DevExpress.XtraEditors.PictureEdit)
+                Dim img As Image = pe.Image
+                pe.Image = Nothing
+                If (img IsNot Nothing) Then img.Dispose()
+            End If
+            c.Dispose()
+        Next
+        controlContenedor.Controls.Clear()
+    End Sub
 
 #End Region
 
