@@ -55,7 +55,7 @@ Public Class __PdfProcessor
         Cerrar()
 
         If IO.File.Exists(Archivo) Then
-            _processor = New PdfDocumentProcessor()
+            If _processor Is Nothing Then _processor = New PdfDocumentProcessor()
             _processor.LoadDocument(Archivo)
             _conectado = True
             Return True
@@ -278,8 +278,12 @@ Public Class __PdfProcessor
             Return True
         Else
             If CargarArchivo() Then
-                Dim r As Boolean = GirarTodasLasPaginas(angulo)
-                Cerrar()
+                Dim r As Boolean
+                Try
+                    r = GirarTodasLasPaginas(angulo)
+                Finally
+                    Cerrar()
+                End Try
                 GirarTodasLasPaginas = r
             Else
                 Return False
@@ -307,8 +311,12 @@ Public Class __PdfProcessor
             Return True
         Else
             If CargarArchivo() Then
-                Dim r As Boolean = GirarPagina(pagina, angulo)
-                Cerrar()
+                Dim r As Boolean
+                Try
+                    r = GirarPagina(pagina, angulo)
+                Finally
+                    Cerrar()
+                End Try
                 GirarPagina = r
             Else
                 Return False
@@ -381,8 +389,12 @@ Public Class __PdfProcessor
             If CargarArchivo() Then
                 ' The recursive call passes rutaDoc unchanged. When it is empty, the user is asked
                 ' for the file after the document has been loaded.
-                Dim r As Boolean = AnexarDocumento(rutaDoc)
-                Cerrar()
+                Dim r As Boolean
+                Try
+                    r = AnexarDocumento(rutaDoc)
+                Finally
+                    Cerrar()
+                End Try
                 Return r
             Else
                 Return False
@@ -411,8 +423,12 @@ Public Class __PdfProcessor
             Return True
         Else
             If CargarArchivo() Then
-                Dim r As Boolean = NuevaPagina()
-                Cerrar()
+                Dim r As Boolean
+                Try
+                    r = NuevaPagina()
+                Finally
+                    Cerrar()
+                End Try
                 Return r
             Else
                 Return False
@@ -440,13 +456,21 @@ Public Class __PdfProcessor
             ' The size comes from the page at zero-based index Min(pagina, numpag - 1). With 5
             ' pages, pagina 3 uses index 3 and pagina 9 uses index 4, the last page.
             Dim recRef As PdfRectangle = _processor.Document.Pages(Math.Min(pagina, numpag - 1)).CropBox
-            _processor.InsertNewPage(pagina, recRef)
+            If pagina >= numpag Then
+                _processor.AddNewPage(recRef)
+            Else
+                _processor.InsertNewPage(pagina + 1, recRef)
+            End If
             _processor.SaveDocument(Archivo)
             Return True
         Else
             If CargarArchivo() Then
-                Dim r As Boolean = InsertarPagina(pagina)
-                Cerrar()
+                Dim r As Boolean
+                Try
+                    r = InsertarPagina(pagina)
+                Finally
+                    Cerrar()
+                End Try
                 Return r
             Else
                 Return False
@@ -475,8 +499,12 @@ Public Class __PdfProcessor
             Return True
         Else
             If CargarArchivo() Then
-                Dim r As Boolean = EliminarPagina(pagina)
-                Cerrar()
+                Dim r As Boolean
+                Try
+                    r = EliminarPagina(pagina)
+                Finally
+                    Cerrar()
+                End Try
                 Return r
             Else
                 Return False
