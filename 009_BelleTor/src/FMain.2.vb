@@ -41,8 +41,9 @@ Partial Public Class FMain
 
     Private Sub BEmail_Click_1(sender As Object, e As EventArgs) Handles BEmail.Click
         Try
-            Dim M = New SW.frmEmail("", "", "", "", "", "", Nothing, "")
-            M.ShowDialog()
+            Using M = New SW.frmEmail("", "", "", "", "", "", Nothing, "")
+                M.ShowDialog()
+            End Using
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -202,8 +203,9 @@ Partial Public Class FMain
         Try
             ' ShowDialog blocks this form until the serial-port window closes. The e-mail folder
             ' and value converter windows use Show and stay non-modal.
-            Dim F As New FPuertoSerie
-            F.ShowDialog()
+            Using F As New FPuertoSerie
+                F.ShowDialog()
+            End Using
         Catch ex As Exception
             Util.MostrarError(ex)
         End Try
@@ -332,7 +334,7 @@ Partial Public Class FMain
                 Call db.Info.RellenaTablas(CoTablas, , ChIncluirBaseDatos.Checked, ChIncluirPropietario.Checked)
             End If
         Catch ex As Exception
-
+            Util.MostrarError(ex)
         End Try
     End Sub
 
