@@ -534,13 +534,15 @@ Partial Public Class FMain
             ' be put back after printing. When the switch to PDFCreator fails, nothing is printed
             ' or restored.
             If SW.Impresora.EstablecerPredeterminada(PDFCreator) Then
-                a = Reflection.Assembly.LoadFile("PDFCreator.clsPDFCreator")
+                Try
+                    a = Reflection.Assembly.LoadFile("PDFCreator.clsPDFCreator")
 
-                MsgBox(a.GetName)
-                s_generada = SW.Form.Imprimir(Me, False)
-
-                ' Puts back the default printer that was active before the switch.
-                SW.Impresora.EstablecerPredeterminada(impactual)
+                    MsgBox(a.GetName)
+                    s_generada = SW.Form.Imprimir(Me, False)
+                Finally
+                    ' Puts back the default printer that was active before the switch.
+                    SW.Impresora.EstablecerPredeterminada(impactual)
+                End Try
 
             End If
 
@@ -551,16 +553,20 @@ Partial Public Class FMain
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim n As Integer = 1
-        Dim b As String
-        Dim c As String
-        b = InputBox("Número", , "1")
-        If b <> "" Then
-            n = CInt(b)
-            ' For input 5 the text handed to the checksum is Chr(2) & "500P".
-            c = (Chr(2) & CStr(n) & "00P").STR_XOR_CheckSum
-            MsgBox(c)
-        End If
+        Try
+            Dim n As Integer = 1
+            Dim b As String
+            Dim c As String
+            b = InputBox("Número", , "1")
+            If b <> "" Then
+                n = CInt(b)
+                ' For input 5 the text handed to the checksum is Chr(2) & "500P".
+                c = (Chr(2) & CStr(n) & "00P").STR_XOR_CheckSum
+                MsgBox(c)
+            End If
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+        End Try
 
     End Sub
 
@@ -647,10 +653,12 @@ Partial Public Class FMain
                 s = Chr(CInt(i))
                 If SL.Sistema.Archivo.GrabarTexto(t, s) Then
                     MsgBox("Archivo generado" & vbCrLf & t)
+                Else
+                    MsgBox("Archivo no generado" & vbCrLf & t)
                 End If
             End If
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex)
         End Try
     End Sub
 
