@@ -22,14 +22,17 @@ Partial Public Class FMain
 		Try
 
 			' The bitmap matches the label's client area, so anything drawn outside it is clipped.
-			_img = New Bitmap(LJustificar.ClientRectangle.Width, LJustificar.ClientRectangle.Height)
+			Dim nuevaImg As New Bitmap(LJustificar.ClientRectangle.Width, LJustificar.ClientRectangle.Height)
+			If _img IsNot Nothing Then _img.Dispose()
+			_img = nuevaImg
 			Dim Rayos As Graphics = Graphics.FromImage(_img)
 			Rayos.Clear(Color.White)
-			' Now.Second (0 to 59) is used as the first point for both this circle and the flood
-			' fill below, so each click moves them together.
-			SL.Dibujo.DibujaCirculo(Rayos, Pens.Black, Now.Second, 30, 10)
+			' Now.Second (0 to 59) is read once and used as the first point for both this circle
+			' and the flood fill below, so each click moves them together.
+			Dim segundo As Integer = Now.Second
+			SL.Dibujo.DibujaCirculo(Rayos, Pens.Black, segundo, 30, 10)
 			SL.Dibujo.DibujaCirculo(Rayos, Pens.Blue, 60, 30, 10, Brushes.Aqua)
-			SL.Dibujo.Relleno.UnsafeFloodFill(_img, Now.Second, 30, Color.Green)
+			SL.Dibujo.Relleno.UnsafeFloodFill(_img, segundo, 30, Color.Green)
 			' The Graphics is released before Invalidate, so the finished bitmap is painted.
 			Rayos.Dispose()
 			' Queues a Paint event, which copies _img onto the label.
@@ -208,6 +211,7 @@ Partial Public Class FMain
 				ListaMensajes.NuevaLinea("PROCESO TERMINADO CON FALLOS **** ")
 			End If
 			ListaMensajes.ShowDialog()
+			ListaMensajes.Dispose()
 
 		Catch ex As Exception
 			Util.MostrarError(ex)
@@ -416,13 +420,15 @@ Partial Public Class FMain
 	End Sub
 
 	Private Sub BLvSubir_Click(sender As Object, e As EventArgs) Handles BLvSubir.Click
-		' Needs a selected item: SelectedIndices(0) throws ArgumentOutOfRangeException when the
-		' selection is empty.
+		' Does nothing without a selected item, since SelectedIndices(0) throws
+		' ArgumentOutOfRangeException when the selection is empty.
+		If LV.SelectedIndices.Count = 0 Then Exit Sub
 		Form.Control.LV.MoverElemento(LV, LV.SelectedIndices(0), "S")
 	End Sub
 
 	Private Sub BLvBajar_Click(sender As Object, e As EventArgs) Handles BLvBajar.Click
-		' Same requirement as BLvSubir: one item must be selected.
+		' Same as BLvSubir: nothing happens without a selected item.
+		If LV.SelectedIndices.Count = 0 Then Exit Sub
 		Form.Control.LV.MoverElemento(LV, LV.SelectedIndices(0), "B")
 	End Sub
 
@@ -497,6 +503,7 @@ Partial Public Class FMain
 		Dim f As frmTest
 		f = New frmTest
 		f.ShowDialog()
+		f.Dispose()
 	End Sub
 
 	Private Sub BCapturarImagenControl_Click(sender As Object, e As EventArgs) Handles BCapturarImagenControl.Click
@@ -517,6 +524,7 @@ Partial Public Class FMain
 				CopiarImagen(BCapturarImagenControl)
 				Util.DarMensaje("Copiado")
 			End If
+			img.Dispose()
 
 
 		Catch ex As Exception
@@ -571,6 +579,7 @@ Partial Public Class FMain
 			listamensajes.NuevaLinea("Carga de imágenes finalizada: " & Format(Now, "G"))
 			listamensajes.NuevaLinea(imagenes.Svg.Count.ToString & " imágenes cargadas")
 			listamensajes.ShowDialog()
+			listamensajes.Dispose()
 
 			' The same __Imagenes instance serves all three controls, and each call sets its own
 			' size.
