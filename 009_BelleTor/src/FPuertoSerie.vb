@@ -76,17 +76,21 @@ Public Class FPuertoSerie
     End Sub
 
     Private Sub BTipo_Click(sender As Object, e As EventArgs) Handles BTipo.Click
-        Dim puerto As String = Me.CoPuertoSerie.Text
-        If (puerto = "") Then Exit Sub
+        Try
+            Dim puerto As String = Me.CoPuertoSerie.Text
+            If (puerto = "") Then Exit Sub
 
-        ' Using closes the port after the probe, even if EsUnModem throws.
-        Using sp As SW.Sistema.PuertosSerie.PuertoRs232 = New SW.Sistema.PuertosSerie.PuertoRs232(puerto, Me.CoConfig.Text)
-            If (sp.EsUnModem() = True) Then
-                Me.LModem.Text = "Es modem"
-            Else
-                Me.LModem.Text = "No es modem"
-            End If
-        End Using
+            ' Using closes the port after the probe, even if EsUnModem throws.
+            Using sp As SW.Sistema.PuertosSerie.PuertoRs232 = New SW.Sistema.PuertosSerie.PuertoRs232(puerto, Me.CoConfig.Text)
+                If (sp.EsUnModem() = True) Then
+                    Me.LModem.Text = "Es modem"
+                Else
+                    Me.LModem.Text = "No es modem"
+                End If
+            End Using
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
+        End Try
     End Sub
 
     Private Sub BCodigoAscii_Click(sender As Object, e As EventArgs) Handles BCodigoAscii.Click
@@ -96,8 +100,10 @@ Public Class FPuertoSerie
                 If (Me.TRespuesta.Text <> "") Then
                     Dim p As Integer = CInt(Me.TPosicion.Text)
                     ' Position is 1-based: for reply "OK", position 2 reads "K" and shows 75. Zero
-                    ' or a negative number makes Substring throw, and the empty Catch swallows it.
-                    If (p <= Me.TRespuesta.Text.Length) Then
+                    ' or a negative number is reported as an incorrect position.
+                    If (p < 1) Then
+                        Me.LAscii.Text = "Posición incorrecta."
+                    ElseIf (p <= Me.TRespuesta.Text.Length) Then
                         Dim caracter As String = Me.TRespuesta.Text.Substring(p - 1, 1)
                         Me.LAscii.Text = Format(Asc(CChar(caracter)), "")
                     Else
