@@ -2,6 +2,7 @@ Public Class FVias
     Public z_Via As Integer
     Private _ViaDefecto As Integer
     Private _CerrarAlMarcarVia As Boolean
+    Private _LecturaRecibida As Boolean
 
 #Region "Eventos de Módbus Maestro"
     Dim _MBmaster As ModbusTCP.Master
@@ -36,7 +37,7 @@ Public Class FVias
         AddHandler _MBmaster.OnResponseData, AddressOf MBmaster_OnResponseData
         _CerrarAlMarcarVia = CerrarAlMarcarVia
         ' A negative lane is only put in the text box. A positive one is written on the first
-        ' tick, and zero does neither.
+        ' tick after a read reply, and zero does neither.
         If Via < 0 Then
             TVia.Text = Math.Abs(Via).ToString
         ElseIf Via > 0 Then
@@ -51,7 +52,7 @@ Public Class FVias
             ' The LED blinks on each poll.
             LLectura.Visible = Not LLectura.Visible
             LeerViasLlenas()
-            If _ViaDefecto > 0 Then
+            If _ViaDefecto > 0 AndAlso _LecturaRecibida Then
                 Dim ViaAMarcar As Integer
                 ViaAMarcar = _ViaDefecto
                 ' This is cleared before the write, so a full lane or an exception is not retried
@@ -101,6 +102,7 @@ Public Class FVias
                             Me.Controls.Find("LVia" & I.ToString, True)(0).BackColor = Color.Green
                         End If
                     Next
+                    _LecturaRecibida = True
             End Select
         End If
     End Sub
