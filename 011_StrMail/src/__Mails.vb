@@ -84,11 +84,12 @@ Public Class __Mails
                         Dim condicionInforme As String = DrMail("Condicion").ToString
                         ReemplazarCamposEntreTexto(condicionInforme, drEnviar, Me.TipoConexion, "##")
 
-                        ' A generation failure only logs. The mail below is still sent with
-                        ' whatever is at Archivo.
+                        ' A generation failure is logged and counted as failed, and no mail is
+                        ' sent for this row.
+                        Dim Generado As Boolean = False
                         Try
                             If Me.GenerarArchivo(informe, condicionInforme, Archivo) Then
-
+                                Generado = True
                             Else
                                 If ArchivoLog <> "" Then Sistema.Archivo.GrabarTexto(ArchivoLog, Format(Now, "G") & "****ERROR AL GENERAR ARCHIVO*****" & idMail.ToString & "-" & Mail & ":" & Descripcion & ":" & Archivo, True)
                             End If
@@ -98,6 +99,10 @@ Public Class __Mails
                                 Sistema.Archivo.GrabarTexto(ArchivoLog, ex.ToString, True)
                             End If
                         End Try
+                        If Not Generado Then
+                            NumKO = NumKO + 1
+                            Continue For
+                        End If
                     End If
 
 
