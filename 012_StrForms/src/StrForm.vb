@@ -377,7 +377,7 @@ Public Class StrForm
                         Dim DVForm As DataView = Controles.DvPropiedades(IdControl, "Propiedad='IdForm'")
                         If DVForm IsNot Nothing Then
                             Dim IdFormHijo As Integer = A_Integer(DVForm(0)("Valor").ToString)
-                            GeneraControles(ControlPadre, 93, IdFormHijo)
+                            GeneraControles(ControlPadre, 0, IdFormHijo)
                         End If
                     ElseIf TipoEsToolStripItem(Tipo) Then
                         Dim TSI As ToolStripItem = CrearToolStripItem(Tipo)
@@ -419,7 +419,12 @@ Public Class StrForm
                             Case "FORM"
                                 ' A top-level FORM row describes the generated window itself.
                                 ' Its properties, events and children apply to ControlPadre
-                                ' rather than to a new control.
+                                ' rather than to a new control. An embedded form (IdForm set)
+                                ' only brings its controls; its window keeps the host's look.
+                                If IdForm <> 0 Then
+                                    GeneraControles(ControlPadre, IdControl, IdForm)
+                                    Continue For
+                                End If
                                 Ctl = ControlPadre
                             Case Else
                                 Dim NuevoCtl As Object = CrearControl(Tipo, TS)
@@ -441,7 +446,7 @@ Public Class StrForm
                         ' whatever tag is left, so event actions outlive a configured Tag.
                         AsignaPropiedades(Ctl, IdControl)
                         AsignaEventos(Ctl, IdControl)
-                        GeneraControles(Ctl, IdControl)
+                        GeneraControles(Ctl, IdControl, IdForm)
                     End If
                 End If
             Next
@@ -1744,7 +1749,7 @@ Public Class StrForm
 
             ' The sibling has to move first. If this control took NewOrden before the UPDATE
             ' ran, the WHERE would match both rows.
-            If _DB_Forms.EjecutarSql("UPDATE FORM_Controles SET Orden=" & Orden.ToString & " WHERE IdPadre=" & IdPadre.ToString & " AND Orden=" & NewOrden.ToString, False) Then
+            If _DB_Forms.EjecutarSql("UPDATE FORM_Controles SET Orden=" & Orden.ToString & " WHERE " & If(IdPadre = 0, "IdPadre IS NULL AND IdForm=" & _Id.ToString, "IdPadre=" & IdPadre.ToString) & " AND Orden=" & NewOrden.ToString, False) Then
                 Dim Campos() As String = {"Orden"}
                 Dim Valores() As Object = {NewOrden}
                 If ActualizarControl(IdControl, Campos, Valores) Then
