@@ -36,7 +36,7 @@ Partial Public Class FMain
             ' company that was set before any change.
             If _nexusSession IsNot Nothing Then sEmpresaActual = _nexusSession.NAX_Empresa
 
-            Dim oFConfiguracion As New DocusOCR.FConfiguracion
+            Using oFConfiguracion As New DocusOCR.FConfiguracion
             ' Cancel counts as success. After OK, the result is True only if ConectarTodo
             ' succeeds. A failed connect or an error returns False.
             If oFConfiguracion.ShowDialog = Windows.Forms.DialogResult.OK Then  'Desde el focm de configuración han dado al botón OK
@@ -48,6 +48,7 @@ Partial Public Class FMain
             Else
                 Return True
             End If
+            End Using
 
         Catch ex As Exception
             Util.MostrarError(ex, "")
