@@ -157,8 +157,9 @@ Partial Public Class FMain
 
     Private Sub AcercaDeNexusEscanerMenuItem_Click(sender As Object, e As System.EventArgs) Handles AcercaDeNexusEscanerMenuItem.Click
         Try
-            Dim Splash As New SplashScreenOCR
-            Splash.ShowDialog()
+            Using Splash As New SplashScreenOCR
+                Splash.ShowDialog()
+            End Using
 
         Catch ex As Exception
             Call SW.Util.MostrarError(ex, "")
