@@ -225,7 +225,7 @@ Partial Public Class FMain
     Private Function VerAsiento() As Boolean
         Try
             ' The button state acts as a guard, so calling this while the button is hidden or
-            ' disabled does nothing. Errors are swallowed and return False.
+            ' disabled does nothing. Errors are shown to the user and return False.
             If BVerAsiento.Visible And BVerAsiento.Enabled Then
                 Dim NumInterno As Integer = LNumInterno.Text.A_Integer
                 If NumInterno <> 0 Then
@@ -233,6 +233,7 @@ Partial Public Class FMain
                 End If
             End If
         Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Function
     Private Function VerCartera() As Boolean
