@@ -368,7 +368,7 @@ Partial Public Class FMain
 			End If
 			BActualizarCache.Visible = False
 		Catch ex As Exception
-
+			SW.Util.MostrarError(ex, "")
 		End Try
 
 	End Sub
@@ -509,7 +509,8 @@ Partial Public Class FMain
 				_voiceInput.Iniciar(Nothing, False)
 			End If
 		Catch ex As Exception
-
+			_voiceInput = Nothing
+			SW.Util.MostrarError(ex, "")
 		End Try
 	End Sub
 
