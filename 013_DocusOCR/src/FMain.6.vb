@@ -110,7 +110,7 @@ Partial Public Class FMain
                     ' trailing % is a prefix match, so "B123" matches "B12345678". TOP 1 with
                     ' ORDER BY FECHA DESC takes the most recent matching document. Only rows whose
                     ' CODPRO is '0' after LTRIM are searched.
-                    Dim SQL As String = "SELECT TOP 1 NOMPRO,DTOPRO,DOCPAG,CODBAN FROM CABEFACC WHERE LTRIM(CODPRO)='0' AND NIFPRO LIKE '" & Me.TGenericoCif.Text.Replace("'", "''") & "%' ORDER BY FECHA DESC"
+                    Dim SQL As String = "SELECT TOP 1 NOMPRO,DTOPRO,DOCPAG,CODBAN FROM " & tabla & " WHERE LTRIM(CODPRO)='0' AND NIFPRO LIKE '" & Me.TGenericoCif.Text.Replace("'", "''") & "%' ORDER BY FECHA DESC"
                     Dim row As DataRow = Me._nexusSession.StrDb.DimeDataRow(SQL)
                     If row IsNot Nothing Then
                         TGenericoNombre.Text = row(0).ToString
@@ -162,7 +162,7 @@ Partial Public Class FMain
     Private Sub CoFormaPago_EditValueChanging(sender As Object, e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles CoFormaPago.EditValueChanging
         Try
             If _nexusSession IsNot Nothing Then
-                LFormaPagoNombre.Text = _nexusSession.StrNax.DB_FormaPagoDimeNombre(_nexusSession.StrDb, Me.CoFormaPago.Text)
+                LFormaPagoNombre.Text = _nexusSession.StrNax.DB_FormaPagoDimeNombre(_nexusSession.StrDb, Convert.ToString(e.NewValue))
             End If
 
         Catch ex As Exception
