@@ -18,6 +18,7 @@ Public Class ClXtraChart
             End If
             If Modal Then
                 grafxtra.ShowDialog()
+                grafxtra.Dispose()
             Else
                 grafxtra.Show()
             End If
