@@ -224,13 +224,11 @@ Partial Public Class ClXtraEditors
 
                 Case TiposEditor.DX_CheckButton
                     Dim CheckButton As New DevExpress.XtraEditors.CheckButton
-                    ' A new record with an empty default leaves the button unchecked and sets no
-                    ' caption.
+                    ' A new record with an empty default leaves the button unchecked.
                     If EsNuevo Then
                         If ValorDefecto <> "" Then
                             CheckButton.Checked = ValorDefecto.A_Boolean
                             CheckButton.ForeColor = ColorValorDefecto
-                            CheckButton.Text = Titulo
                         End If
                     Else
                         If Valor Is Nothing Then
@@ -238,8 +236,8 @@ Partial Public Class ClXtraEditors
                         Else
                             CheckButton.Checked = Valor.ToString.A_Boolean
                         End If
-                        CheckButton.Text = Titulo
                     End If
+                    CheckButton.Text = Titulo
                     If Subrutina_TextChanged IsNot Nothing Then
                         AddHandler CheckButton.CheckedChanged, Subrutina_TextChanged
                     End If
@@ -480,7 +478,7 @@ Partial Public Class ClXtraEditors
                             End If
                         Else
                             'Modificación
-                            If Valor.ToString <> "" Then
+                            If Valor IsNot Nothing AndAlso Valor.ToString <> "" Then
                                 Ctrl.Text = Math.Abs(CType(Valor.ToString.A_Boolean, Integer)).ToString
                             Else
                                 Ctrl.Text = ""
@@ -497,10 +495,10 @@ Partial Public Class ClXtraEditors
                             If Tipo = TiposDatos.Memo Then
                                 ' Bare LF line breaks become CRLF so that the Windows control
                                 ' shows them as line breaks.
-                                Ctrl.Text = Valor.ToString.Replace(vbLf, vbNewLine)
+                                Ctrl.Text = If(Valor Is Nothing, "", Valor.ToString).Replace(vbCrLf, vbLf).Replace(vbLf, vbNewLine)
                             Else
 
-                                Ctrl.Text = Valor.ToString
+                                Ctrl.Text = If(Valor Is Nothing, "", Valor.ToString)
                             End If
                         End If
                 End Select
