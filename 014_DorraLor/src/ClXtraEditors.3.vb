@@ -340,7 +340,7 @@ Partial Public Class ClXtraEditors
                     campoNombre = cName
                     EncontradoNombre = True
                 End If
-                If cName.ToUpper = campoIdCodigo.ToUpper Then
+                If cName.ToUpper = campoIdCodigo?.ToUpper Then
                     campoIdCodigo = cName
                     EncontradoId = True
                 End If
