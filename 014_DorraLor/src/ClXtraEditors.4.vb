@@ -121,8 +121,8 @@ Partial Public Class ClXtraEditors
 #Region "Seleccionar de Tabla o Archivo"
 
         ''' <summary>
-        ''' A Nothing table attaches nothing and still returns True. This overload adds a
-        ''' ButtonClick handler on every call without removing an earlier one.
+        ''' A Nothing table attaches nothing and still returns True. This overload replaces any
+        ''' earlier selection ButtonClick handler, so it stays attached once.
         ''' </summary>
         Public Shared Function CargarFuncionesSqlSeleccion(ByVal Control As DevExpress.XtraEditors.ButtonEdit, dt As DataTable, Optional nombreListado As String = "") As Boolean
             '
@@ -137,6 +137,7 @@ Partial Public Class ClXtraEditors
                     ' prefix set just above.
                     Control.Properties.Buttons(0).Tag = dt
                     '
+                    RemoveHandler Control.ButtonClick, AddressOf Delegado_SeleccionarSql_ButtonClick
                     AddHandler Control.ButtonClick, AddressOf Delegado_SeleccionarSql_ButtonClick
                     '
                 End If
@@ -229,8 +230,8 @@ Partial Public Class ClXtraEditors
                     '
                     Dim S As String = C.Properties.Tag.ToString
                     ' Properties.Tag holds either "DT:" plus a listing name, or the query text. A
-                    ' tag of three characters or fewer opens nothing.
-                    If S <> "" AndAlso S.Length > 3 Then
+                    ' tag of three characters or fewer, other than "DT:", opens nothing.
+                    If S <> "" AndAlso (S.Length > 3 OrElse S = "DT:") Then
                         '
                         If C.Properties.Buttons(0).Tag IsNot Nothing Then
                             '
@@ -502,8 +503,10 @@ Partial Public Class ClXtraEditors
                     _Layout.Print()
                 End If
                 '
+                Return True
             Catch ex As Exception
                 MostrarError(ex, "")
+                Return False
             End Try
             '
         End Function
