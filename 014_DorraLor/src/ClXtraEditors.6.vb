@@ -306,9 +306,9 @@ Partial Public Class ClXtraEditors
                     SW.Util.DarMensaje("Error: No está habilitada la generación de tareas")
                     Exit Sub
                 End If
-                If Not Me.NoCerrarFormulario Then
-                    If Not Me._Layout Is Nothing Then
-                        If Me.Grabar(Nothing, True) Then
+                If Not Me._Layout Is Nothing Then
+                    If Me.Grabar(Nothing, True) Then
+                        If Not Me.NoCerrarFormulario Then
                             Dim F As System.Windows.Forms.Form = Me._Layout.FindForm
                             If Not F Is Nothing Then
                                 F.DialogResult = System.Windows.Forms.DialogResult.OK
