@@ -241,7 +241,7 @@ Partial Public Class ClXtraEditors
                                         EsCampoId = True
                                     Else
                                         'Miramos si hay que crear un nuevo Tab
-                                        If numElementosPestañaActual > MaxNumeroCamposGrupo Then
+                                        If numElementosPestañaActual >= MaxNumeroCamposGrupo Then
                                             numPestaña += 1
                                             GMain = DimeGrupo(Layout.Root, "Tab" & numPestaña.ToString, "")
                                             numElementosPestañaActual = 0
