@@ -173,11 +173,11 @@ Partial Public Class ClXtraEditors
                 If TypeOf Control Is DevExpress.XtraEditors.ComboBoxEdit Then
                     ClXtraEditors.ComboBoxEdit.CargarFunciones(DirectCast(Control, DevExpress.XtraEditors.ComboBoxEdit))
 
-                ElseIf TypeOf Control Is DevExpress.XtraEditors.ButtonEdit Then
-                    ClXtraEditors.ButtonEdit.CargarFuncionesMostrarF12(DirectCast(Control, DevExpress.XtraEditors.ButtonEdit))
-
                 ElseIf TypeOf Control Is DevExpress.XtraEditors.SearchLookUpEdit Then
                     ClXtraEditors.SearchLookupEdit.CargarFunciones(DirectCast(Control, DevExpress.XtraEditors.SearchLookUpEdit))
+
+                ElseIf TypeOf Control Is DevExpress.XtraEditors.ButtonEdit Then
+                    ClXtraEditors.ButtonEdit.CargarFuncionesMostrarF12(DirectCast(Control, DevExpress.XtraEditors.ButtonEdit))
 
                 Else
                     If CargarFunciones(Control) = False Then HayError = True
@@ -206,12 +206,12 @@ Partial Public Class ClXtraEditors
                         DirectCast(sender, DevExpress.XtraEditors.DateEdit).ShowPopup()
                     ElseIf TypeOf sender Is DevExpress.XtraEditors.ComboBoxEdit Then
                         DirectCast(sender, DevExpress.XtraEditors.ComboBoxEdit).ShowPopup()
-                    ElseIf TypeOf sender Is DevExpress.XtraEditors.TextEdit Then
-                        DirectCast(sender, DevExpress.XtraEditors.TextEdit).SelectAll()
                     ElseIf TypeOf sender Is DevExpress.XtraEditors.LookUpEdit Then
                         DirectCast(sender, DevExpress.XtraEditors.LookUpEdit).ShowPopup()
                     ElseIf TypeOf sender Is DevExpress.XtraEditors.SearchLookUpEdit Then
                         DirectCast(sender, DevExpress.XtraEditors.SearchLookUpEdit).ShowPopup()
+                    ElseIf TypeOf sender Is DevExpress.XtraEditors.TextEdit Then
+                        DirectCast(sender, DevExpress.XtraEditors.TextEdit).SelectAll()
                     ElseIf TypeOf sender Is StrSearchLookupEdit Then
                         DirectCast(sender, StrSearchLookupEdit).SearchLookupEdit.ShowPopup()
                     End If
@@ -231,6 +231,7 @@ Partial Public Class ClXtraEditors
             AddHandler Control.TextChanged, AddressOf ControlSql_TextChanged
             AddHandler Control.Leave, AddressOf ControlSql_Leave
             ControlSql_Leave(Control, New EventArgs)
+            Return True
 
         Catch ex As Exception
         Finally
