@@ -22,10 +22,11 @@ Partial Class FGridLista
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FGridLista))
         Me.GridControl1 = New DevExpress.XtraGrid.GridControl()
         Me.gridView1 = New DevExpress.XtraGrid.Views.Grid.GridView()
-        Me.BarManager1 = New DevExpress.XtraBars.BarManager()
+        Me.BarManager1 = New DevExpress.XtraBars.BarManager(Me.components)
         Me.Bar1 = New DevExpress.XtraBars.Bar()
         Me.MenuBar = New DevExpress.XtraBars.Bar()
         Me.BarBRehacerLista = New DevExpress.XtraBars.BarButtonItem()
@@ -62,7 +63,7 @@ Partial Class FGridLista
         Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl()
         Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl()
         Me.barDockControlRight = New DevExpress.XtraBars.BarDockControl()
-        Me.ImageList1 = New System.Windows.Forms.ImageList()
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.BarCheckItem1 = New DevExpress.XtraBars.BarCheckItem()
         CType(Me.GridControl1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.gridView1, System.ComponentModel.ISupportInitialize).BeginInit()
