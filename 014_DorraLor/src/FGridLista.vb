@@ -493,9 +493,13 @@ Public Class FGridLista
             Me.TSB_Grabar.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
             Me.TSB_Aceptar.Enabled = True
             If res Then
-                ' The row count always comes from the first table of the manager's DataSet, not
-                ' from the table named in _Tabla.
-                registros = _StrGrid.DS.Tables(0).Rows.Count
+                ' The row count comes from the table named in _Tabla, or from the first table of
+                ' the manager's DataSet when no name is set.
+                If _Tabla <> "" Then
+                    registros = _StrGrid.DS.Tables(_Tabla).Rows.Count
+                Else
+                    registros = _StrGrid.DS.Tables(0).Rows.Count
+                End If
             Else
                 registros = 0
             End If
@@ -768,10 +772,13 @@ ende:
     ''' </summary>
     Private Sub EditableMenuItem_CheckedChanged(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles EditableMenuItem.CheckedChanged
         Try
+            If EditableMenuItem.Checked = z_Editable Then Exit Sub
             ' Si está en modo de edición se cierra ésta
             If GrabarCambios(True) Then
                 z_Editable = EditableMenuItem.Checked
                 ActivarEdicion()
+            Else
+                EditableMenuItem.Checked = z_Editable
             End If
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
@@ -826,6 +833,7 @@ ende:
                 Me.TFiltro.Enabled = False
             End If
         Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 #End Region
