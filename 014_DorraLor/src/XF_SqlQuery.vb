@@ -13,6 +13,7 @@ Public Class XF_SqlQuery
     Public noEjecutar As Boolean
     Private _usuario As String
     Private _dragNode As DevExpress.XtraTreeList.Nodes.TreeListNode
+    Private _nodoAnterior As DevExpress.XtraTreeList.Nodes.TreeListNode
     Private _TL As __XtraTree
     Public _log As __Log
 
@@ -370,7 +371,7 @@ Public Class XF_SqlQuery
 
     ''' <summary>
     ''' Uses the selected text only when the box is checked and something is selected; otherwise it
-    ''' uses the whole editor. Line breaks become spaces, so the text passed on is one line.
+    ''' uses the whole editor. Line breaks become line feeds, so a line comment ends with its line.
     ''' </summary>
     Private Function iSql() As String
         Dim sql As String
@@ -380,7 +381,7 @@ Public Class XF_SqlQuery
         Else
             sql = TSql.Text
         End If
-        sql = sql.Replace(vbCrLf, " ")
+        sql = sql.Replace(vbCrLf, vbLf)
         Return sql
 
     End Function
@@ -647,7 +648,9 @@ Public Class XF_SqlQuery
     End Function
 
     Private Sub TreeListCap_FocusedNodeChanged(sender As Object, e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs) Handles TreeListCap.FocusedNodeChanged
+        _nodoAnterior = e.OldNode
         Rellenar()
+        _nodoAnterior = Nothing
     End Sub
 
     ''' <summary>
@@ -672,16 +675,16 @@ Public Class XF_SqlQuery
 
             Dim res As Boolean
             If id = 0 Then
-                Dim capitulo As String = DimeCapituloActual()
-                ' A new sentence needs a focused chapter node. A focused sentence key ("·Id=n") or
-                ' no focus is rejected.
+                Dim capitulo As String = If(_nodoAnterior IsNot Nothing, DimeCapitulo(_nodoAnterior), DimeCapituloActual())
+                ' A new sentence needs a chapter node: the one focused before a focus change, or
+                ' else the focused one. A sentence key ("·Id=n") or no node is rejected.
                 If (capitulo = "") OrElse capitulo.StartsWith("·Id", StringComparison.Ordinal) Then
                     MsgBox("No hay seleccionado ningún capítulo donde grabar la instrucción SQL")
                     Return False
                 End If
                 ReDim Preserve valores(5)
                 valores(5).Campo = "Capitulo"
-                valores(5).Valor = DimeCapituloActual()
+                valores(5).Valor = capitulo
                 ' NuevoRegistro returns the new Id. A result of 0 is treated as failure and leaves
                 ' LId at 0.
                 Dim id_nuevo As Integer = _db.NuevoRegistro("UT_SqlSentencias", valores, "Id", Nothing)
@@ -795,6 +798,7 @@ Public Class XF_SqlQuery
                 BCancelar.Enabled = False
                 Return True
             Else
+                If Not PuedoRellenar() Then Return False
                 Return Vaciar()
             End If
         Catch ex As Exception
