@@ -296,10 +296,11 @@ Public Class XF_Vinculo
     Private Sub TRuta_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles TRuta.ButtonClick
         Try
             If RaTipoVinculo.SelectedIndex = 0 Then
-                Dim ff As New System.Windows.Forms.FolderBrowserDialog
-                If ff.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    TRuta.Text = ff.SelectedPath
-                End If
+                Using ff As New System.Windows.Forms.FolderBrowserDialog
+                    If ff.ShowDialog = Windows.Forms.DialogResult.OK Then
+                        TRuta.Text = ff.SelectedPath
+                    End If
+                End Using
             Else
                 Dim archivo As String = SW.Util.FormAbrirArchivo("Archivo:", "*.*", "*.*|*.*", False)
                 If archivo <> "" Then
@@ -392,6 +393,9 @@ Public Class XF_Vinculo
             ' The drop hint is put back only when the panel held something, so an empty panel
             ' stays empty.
             If PanelDoc.Controls.Count > 0 Then
+                For i As Integer = PanelDoc.Controls.Count - 1 To 0 Step -1
+                    PanelDoc.Controls(i).Dispose()
+                Next
                 PanelDoc.Controls.Clear()
                 Dim D As New DevExpress.XtraEditors.LabelControl
                 D.Text = "Arrastre aquí los documentos a vincular"
@@ -485,6 +489,7 @@ Public Class XF_Vinculo
     End Sub
 
     Private Sub BBI_Nuevo_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_Nuevo.ItemClick
+        If PuedoMoverme() = False Then Exit Sub
         Vaciar()
     End Sub
 
@@ -571,6 +576,7 @@ Public Class XF_Vinculo
 
     Private Sub TCaducidad_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TCaducidad.EditValueChanged
         Try
+            HayCambios()
             ' A date-only value means midnight, so an expiry of today already counts as past and
             ' shows in red. Empty or invalid text takes the default colour copied from TAnulacion.
             If TCaducidad.Text = "" OrElse IsDate(TCaducidad.Text) = False OrElse Not CDate(TCaducidad.Text) < Now() Then
