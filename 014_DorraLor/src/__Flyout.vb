@@ -45,6 +45,9 @@ Public Class __Flyout
         Dim oKeydownHelper As New __FlyoutPanelKeydownHelper()
         Application.AddMessageFilter(oKeydownHelper)
         oKeydownHelper.Panels.Add(_fo)
+        If _controlPropietario IsNot Nothing Then
+            AddHandler _controlPropietario.Disposed, Sub(s As Object, e As EventArgs) Application.RemoveMessageFilter(oKeydownHelper)
+        End If
 
         AddHandler _fo.TextChanged, AddressOf FlyoutPanelControl1_TextChanged
         AddHandler _fo.KeyDown, AddressOf FlyoutPanel1_KeyDown
@@ -213,7 +216,10 @@ Public Class __Flyout
                 Next panel
             ElseIf m.Msg = &H100 AndAlso CInt(m.WParam) = Keys.F3 Then
                 For Each panel In Panels
-                    panel.Text = "F3"
+                    If panel.IsPopupOpen Then
+                        panel.Text = ""
+                        panel.Text = "F3"
+                    End If
                 Next panel
             End If
             Return False
