@@ -11,6 +11,7 @@ Public Class __UtilidadesDB
             ' call returns at once, so True only means the window opened.
             If formPadre Is Nothing Then
                 f.ShowDialog()
+                f.Dispose()
             Else
                 f.Tag = SW.Form.MDI.DimeNuevoTag(formPadre, "SQL")
                 f.MdiParent = formPadre
