@@ -135,13 +135,14 @@ Public Class __Variables
                         If .valoresPosibles <> "" Then .tipoEditor = "ComboBox"
                     End With
                 Next
-                Dim nuevoForm = New FEdicion(_db, "Variables", "Variables", "*", "", dfVariables, Nothing, "", True, True, True)
+                Using nuevoForm = New FEdicion(_db, "Variables", "Variables", "*", "", dfVariables, Nothing, "", True, True, True)
 
 
                 If nuevoForm.ShowDialog() = DialogResult.OK Then
                     _drVariables = nuevoForm.strLayout.DrValores
                     Return True
                 End If
+                End Using
                 Return False
             End If
             Return True
@@ -168,6 +169,7 @@ Public Class __Variables
                             res = res.Replace("{FECHA}", "")
                             Do
                                 resValor = InputBox(res)
+                                If resValor = "" Then res = "" : Exit Do
                                 If IsDate(resValor) Then
                                     res = _db.SQL.A_Fecha(CDate(DateValue(resValor)), False)
                                     Exit Do
@@ -187,7 +189,7 @@ Public Class __Variables
                         End If
                         Cursor.Current = Cursors.WaitCursor
                         Dim elTexto = pi & res & pd
-                        res = ReemplazaVariables(elTexto, "")
+                        res = ReemplazaVariables(elTexto, formatoFechas)
                     End If
                 End If
 
