@@ -166,6 +166,7 @@ Public Class __XtraForm
         ''' <param name="ControlPadre">Control propietario de los controles o el formulario propiamente dicho (For Each Control In This.Controls)</param>
         ''' <returns>Devuelve verdadero si no ha originado ningún error</returns>
         Public Function Rellenar(ByRef ControlPadre As Control) As Boolean
+            Dim RellenandoPrevio As Boolean = _Eventos.Rellenando
             Try
                 Dim Campo As String
                 Dim Valor As String
@@ -176,7 +177,7 @@ Public Class __XtraForm
                 If _DR Is Nothing Then Return False
 
                 ' Change handlers read this flag so that values written by the fill are not
-                ' marked as edits. Finally clears it on every exit.
+                ' marked as edits. Finally restores its previous value on every exit.
                 _Eventos.Rellenando = True
 
                 For Each Cnt As Control In ControlPadre.Controls
@@ -205,19 +206,19 @@ Public Class __XtraForm
                                     ' The tag is expected as prefix, dot, field. With prefix
                                     ' "CLI" and tag "cli.Nombre", RefPrefijo is "cli." and
                                     ' matches case-insensitively, and Campo becomes "Nombre".
-                                    ' A tag shorter than the prefix plus one character throws,
-                                    ' which ends the whole fill through the outer Catch.
+                                    ' A tag shorter than the prefix plus one character is
+                                    ' skipped, and the fill goes on with the next control.
+                                    If Campo.Length < LenPref + 1 Then Continue For
                                     Dim RefPrefijo As String = Campo.Substring(0, LenPref + 1)
 
                                     Campo = Campo.Substring(LenPref + 1)
 
-                                    ' A tag with another prefix leaves Valor empty, and the
-                                    ' control below is still written with that empty value.
-                                    If RefPrefijo.ToUpper = _Prefijo.ToUpper & "." Then
-                                        ' A field missing from the row throws here, and the
-                                        ' rest of this fill is abandoned.
-                                        Valor = _DR.Item(Campo).ToString
-                                    End If
+                                    ' A tag with another prefix is skipped, so the control
+                                    ' keeps its current value.
+                                    If RefPrefijo.ToUpper <> _Prefijo.ToUpper & "." Then Continue For
+                                    ' A field missing from the row throws here, and the
+                                    ' rest of this fill is abandoned.
+                                    Valor = _DR.Item(Campo).ToString
                                 Else 'Asignamos todos los valores
                                     Valor = _DR.Item(Campo).ToString
                                 End If
@@ -226,7 +227,7 @@ Public Class __XtraForm
                                 If InStr(Valor, "0:00:00") > 0 Then
                                     Dim TipoCampo = _DR.Table.Columns(Campo).DataType
 
-                                    If TipoCampo = Type.GetType("System.DateTime") Then
+                                    If TipoCampo = Type.GetType("System.DateTime") AndAlso CDate(_DR.Item(Campo)).TimeOfDay = TimeSpan.Zero Then
                                         Valor = Valor.Replace("0:00:00", "")
                                     Else
                                         'Si es otro tipo de datos, no hay que hacer nada
@@ -266,6 +267,7 @@ Public Class __XtraForm
                                 'Sólo asignamos los campos donde el prefijo corresponda a esta tabla (Ver clase datos)
                                 If _Prefijo <> "" Then
                                     Dim LenPref As Integer = _Prefijo.Length
+                                    If Campo.Length < LenPref + 1 Then Continue For
                                     Dim RefPrefijo As String = Campo.Substring(0, LenPref + 1)
 
                                     Campo = Campo.Substring(LenPref + 1)
@@ -290,6 +292,7 @@ Public Class __XtraForm
                                 'Sólo asignamos los campos donde el prefijo corresponda a esta tabla (Ver clase datos)
                                 If _Prefijo <> "" Then
                                     Dim LenPref As Integer = _Prefijo.Length
+                                    If Campo.Length < LenPref + 1 Then Continue For
                                     Dim RefPrefijo As String = Campo.Substring(0, LenPref + 1)
 
                                     Campo = Campo.Substring(LenPref + 1)
@@ -301,8 +304,9 @@ Public Class __XtraForm
                                     CType(Cnt, CheckEdit).Checked = SL.__DB.__A_Boolean(_DR.Item(Campo))
                                 End If
 
-                                ' The handler is attached only to tagged CheckEdits, and each
-                                ' call to Rellenar adds it again.
+                                ' The handler is attached only to tagged CheckEdits, and it is
+                                ' removed first so each control keeps a single one.
+                                RemoveHandler CType(Cnt, CheckEdit).EditValueChanged, AddressOf CheckEdit_Rojo_EditValueChanged
                                 AddHandler CType(Cnt, CheckEdit).EditValueChanged, AddressOf CheckEdit_Rojo_EditValueChanged
                             End If
                         End If
@@ -319,7 +323,7 @@ Public Class __XtraForm
                 SW.Util.MostrarError(ex, "")
                 Return False
             Finally
-                _Eventos.Rellenando = False
+                _Eventos.Rellenando = RellenandoPrevio
             End Try
         End Function
 
