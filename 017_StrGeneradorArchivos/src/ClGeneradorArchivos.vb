@@ -277,7 +277,9 @@ Public Class ClGeneradorArchivos
         Dim db_Destino As __DB = Nothing
         If db_Definicion Is Nothing Then
             Dim Archivo As String = ""
-            LeerConfiguracion(db_Definicion, Archivo)
+            If Not LeerConfiguracion(db_Definicion, Archivo) Then
+                Throw New Exception("La conexión no es válida")
+            End If
         End If
         If db_Definicion.Conectar() Then
             ' Every Vc(n) below is a position in this column list. Adding or reordering columns
@@ -408,8 +410,11 @@ Public Class ClGeneradorArchivos
                         If nombreArchivoPredeterminado <> "" Then
                             sf.FileName = nombreArchivoPredeterminado
                         End If
-                        sf.ShowDialog()
-                        nombreArchivoPredeterminado = sf.FileName
+                        If sf.ShowDialog() = DialogResult.OK Then
+                            nombreArchivoPredeterminado = sf.FileName
+                        Else
+                            nombreArchivoPredeterminado = ""
+                        End If
                     End If
                     If nombreArchivoPredeterminado = "" Then
                         Throw New Exception("No se ha definido el archivo." & vbCrLf & Mensaje2)
@@ -499,19 +504,29 @@ Public Class ClGeneradorArchivos
                     FP.LInfo.Text = "Ejecutando datos " & vbCrLf & plantilla & vbCrLf & condicion
                     FP.LInfo.Refresh()
                 End If
-                bEjecutar = EjecutarSecciones(db_Definicion, db_Origen, db_Destino, DestinoBBDD, SW, plantilla, SeparadorDecimal, condicion, nombreArchivoPredeterminado)
-                If DestinoBBDD Then
-                Else
-                    SW.Close()
-                End If
+                Try
+                    bEjecutar = EjecutarSecciones(db_Definicion, db_Origen, db_Destino, DestinoBBDD, SW, plantilla, SeparadorDecimal, condicion, nombreArchivoPredeterminado)
+                Finally
+                    If DestinoBBDD Then
+                    Else
+                        SW.Close()
+                    End If
+                End Try
 
                 If bEjecutar Then
                     ' File.Move throws when the target exists, so the old file is deleted first.
                     If nombreArchivoTemporal <> nombreArchivoPredeterminado Then
-                        If File.Exists(nombreArchivoPredeterminado) Then
-                            File.Delete(nombreArchivoPredeterminado)
+                        If anexar AndAlso File.Exists(nombreArchivoPredeterminado) Then
+                            Dim codificacionAnexar = DimeCodificacion(codificacion)
+                            If codificacionAnexar Is Nothing Then codificacionAnexar = New System.Text.UTF8Encoding(False)
+                            File.AppendAllText(nombreArchivoPredeterminado, File.ReadAllText(nombreArchivoTemporal, codificacionAnexar), codificacionAnexar)
+                            File.Delete(nombreArchivoTemporal)
+                        Else
+                            If File.Exists(nombreArchivoPredeterminado) Then
+                                File.Delete(nombreArchivoPredeterminado)
+                            End If
+                            File.Move(nombreArchivoTemporal, nombreArchivoPredeterminado)
                         End If
-                        File.Move(nombreArchivoTemporal, nombreArchivoPredeterminado)
                     End If
                     respNombreArchivoGenerado = nombreArchivoPredeterminado
                     Dim EjecutarSql1 As String = Vc(4).ToString
@@ -752,6 +767,7 @@ Public Class ClGeneradorArchivos
     Private Function EjecutarSecciones(ByRef db_Definicion As __DB, ByRef db_Origen As __DB, ByRef db_Destino As __DB, ByRef DestinoBBDD As Boolean,
                                        ByRef SWR As StreamWriter, Plantilla As String, ByVal SepDecimal As String, Condicion As String, Optional ByRef NombreArchivo As String = "") As Boolean
         Dim Linea As String = ""
+        Dim resultado As Boolean = True
         Dim SqlSecciones As String = "SELECT SECCION FROM ZE_EXPORT_SECC"
         SqlSecciones &= " WHERE CODIGO=" & db_Definicion.SQL.PonComillas(Plantilla)
         SqlSecciones &= " AND TIPO='N'"
@@ -762,6 +778,8 @@ Public Class ClGeneradorArchivos
             For Each dr As DataRow In rs.Rows
                 Dim Seccion As Integer = db_Definicion.A_Integer(dr(0))
                 If EjecutarSeccion(db_Definicion, db_Origen, db_Destino, DestinoBBDD, SWR, Plantilla, Seccion, Linea, SepDecimal, Condicion, NombreArchivo) Then
+                Else
+                    resultado = False
                 End If
             Next
             If DestinoBBDD = False Then
@@ -769,7 +787,7 @@ Public Class ClGeneradorArchivos
             End If
             Linea = ""
         End If
-        Return True
+        Return resultado
     End Function
 
     ''' <summary>
@@ -976,6 +994,7 @@ Public Class ClGeneradorArchivos
         Sql &= " ORDER BY ORDEN,OBJETO"
         Dim dt = db_Definicion.DataTable(Sql, Nothing, "Table", False)
         If dt Is Nothing Then Return False
+        Dim campoEnLinea As Boolean = Linea <> ""
         For Each dr2 As DataRow In dt.Rows
             Dim ejecutar As Boolean = False
             Dim Texto = dr2(1).ToString
@@ -1026,6 +1045,7 @@ Public Class ClGeneradorArchivos
                     Case "S" 'Irá un salto de línea
                         Texto = "" 'Los saltos de línea no envían valores... llegarían de un campo especial
                         SaltaLinea(SW, Linea, SeparadorCampos, SepIni, SepFin)
+                        campoEnLinea = False
 
                     ' "X" writes the whole source table as XML, with DocumentElement renamed to
                     ' the section NOMBRE. FORMATO "" keeps NewDataSet, "<NULL>" removes it and any
@@ -1179,12 +1199,13 @@ Public Class ClGeneradorArchivos
                     End If
 
                 End If
-                ' The separator goes in only after existing line text. The first field of a line
-                ' gets none, and an empty field still adds one.
+                ' The separator goes in after line text or an earlier field of the line, so an
+                ' empty first field keeps its column. The first field of a line gets none.
                 If SeparadorCampos <> "" Then
-                    If Linea <> "" Then Linea &= SeparadorCampos
+                    If Linea <> "" Or campoEnLinea Then Linea &= SeparadorCampos
                 End If
                 Linea &= Texto
+                campoEnLinea = True
             End If
         Next
         ' SALTO_LINEA ends the line after all of the row's objects.
