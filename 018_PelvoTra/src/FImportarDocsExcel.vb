@@ -78,11 +78,14 @@ Public Class FImportarDocsExcel
             _NXE = New __NE(VersionA3, ServidorSql, BaseDatosSistema, Usuario, Password, SolicitarPassword, EmpresaDefecto, EsContable, CampoArtDefecto, PedirDescripcionArticuloCero, BuscarPrimeraReferencia, ForzarEjercicioActual)
             ' The system connection is opened before the company one, and the title needs the
             ' company already connected.
-            _NXE.ConectarSistema(True)
-            _NXE.ConectarEmpresa(EmpresaDefecto, False)
+            Dim Conectado As Boolean = _NXE.ConectarSistema(True)
+            Conectado = _NXE.ConectarEmpresa(EmpresaDefecto, False) AndAlso Conectado
+            ' Without both connections there is nothing to import into.
+            BProcesar.Enabled = Conectado
             Text = _NXE.NAX_Empresa & " - Importar documentos"
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
+            BProcesar.Enabled = False
         End Try
     End Sub
 
