@@ -109,8 +109,8 @@ Public Class __Importacion
             Dim fin As String = """" + vbTab ' Fin de bloque multilinea
             Dim a_inicio = InStr(datos, inicio)
             If a_inicio > 0 Then
-                Dim a_fin = InStr(datos, fin)
-                Dim a_fin_vbCrLf = InStr(datos, """" + vbCrLf)
+                Dim a_fin = InStr(a_inicio + Len(inicio), datos, fin)
+                Dim a_fin_vbCrLf = InStr(a_inicio + Len(inicio), datos, """" + vbCrLf)
                 ' Whichever closing form comes first wins. Quote+CRLF covers a multiline cell in
                 ' the last column.
                 If a_fin_vbCrLf > 0 AndAlso (a_fin = 0 OrElse a_fin_vbCrLf < a_fin) Then
@@ -414,12 +414,14 @@ Public Class __Importacion
                     ' Validar los datos antes de grabarlos
 
                     ' Fecha válida
-                    If dp.sFecha = "" AndAlso doc Is Nothing OrElse Not IsDate(dp.sFecha) Then
+                    If (dp.sFecha = "" AndAlso doc Is Nothing) OrElse (dp.sFecha <> "" AndAlso Not IsDate(dp.sFecha)) Then
                         ' A rejected row is counted and stored but opens or closes no document.
                         Dim MSG_ As String = "Fecha incorrecta: " + dp.sFecha + " : " + l.Linea
                         contKo += 1 : datosSinProcesar += vbCrLf + l.Linea : RegistrarError(listBoxError, MSG_)
                         Continue For
                     End If
+                    ' A row without a date belongs to the open document and takes its date.
+                    If dp.sFecha = "" Then dp.sFecha = fecha
 
                     ' Tercero que exista o se cree
                     If Not DimeDatosTercero(dp) Then
@@ -471,6 +473,7 @@ Public Class __Importacion
                         ' written, and the next row tries to open a header again.
                         If doc Is Nothing Then
                             If regLog IsNot Nothing Then regLog(False, dp.sTipo, dp.CodTercero, dp.NombreTercero, dp.sFecha, dp.sReferencia, "", 0, 0, 0, dp.sFechaPago, 0, "Error grabando cabecera", 0)
+                            contKo += 1 : datosSinProcesar += vbCrLf + l.Linea
                         Else
                             docTipo = dp.sTipo
                             fecha = dp.sFecha
@@ -487,11 +490,12 @@ Public Class __Importacion
                         If _NXE.StrNax.docNuevaLinea(docTipo, doc, dp.Cuenta, dp.Concepto, dp.CodArticulo, dp.Unidades, False, dp.Precio, dp.pDesc1, dp.pDesc2, dp.pDesc3, dp.pDesc4, dp.TipIva, 0, 0, dp.camposLin, cabecera.ValoresLin, Nothing, Nothing, dp.camposLinF, cabecera.ValoresLinF) = False Then
                             ' Error registrando la línea
                             contKo += 1 : datosSinProcesar += vbCrLf + l.Linea
+                        Else
+                            cont += 1
                         End If
 
                     End If
 
-                    cont += 1
                     If pbc IsNot Nothing Then pbc.EditValue = cont + contKo
 
                     AuxNumEstraOld = error_
