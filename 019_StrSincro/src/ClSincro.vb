@@ -172,7 +172,7 @@ Public Class ClSincro
         If Archivo = "" Then Archivo = Application.StartupPath & "\StrSincro.Cfg"
         CadenaConexion = "" : TipoConexion = 0
         If IO.File.Exists(Archivo) Then
-            Dim Rd As New IO.StreamReader(Archivo)
+            Using Rd As New IO.StreamReader(Archivo)
             Do
                 Linea = Rd.ReadLine
                 If Linea Is Nothing Then
@@ -201,7 +201,7 @@ Public Class ClSincro
                     End If
                 End If
             Loop While Not Linea Is Nothing
-            Rd.Close()
+            End Using
             StrBase = New SW.__DB(SL.__DB.__DimeTipoConexion(TipoConexion), CadenaConexion, NombreConexion, Nothing, "", "", 45, "")
             If StrBase.Conectar Then Return True Else Exit Function
         Else
@@ -606,6 +606,7 @@ Public Class ClSincro
             End If
 
         Catch ex As Exception
+            If db_des IsNot Nothing AndAlso db_des.HayTransaccion Then db_des.Transaccion("R")
             Throw New Exception("Error ejecutando sección " & Seccion.ToString, ex)
         End Try
         Return False
@@ -772,7 +773,7 @@ Public Class ClSincro
                 SqlUpdate &= " SET " & AccLinea
                 SqlUpdate &= " WHERE " & CondicionClaveOrigen
                 SqlUpdate = SqlUpdate.Replace("{NOW}", BBDD_Origen.SQL.A_Fecha(CDate(Format(Now, "d")), False))
-                SqlUpdate = SqlUpdate.Replace("{NOW_H}", BBDD_Origen.SQL.A_Fecha(CDate(Format(Now, "G")), False))
+                SqlUpdate = SqlUpdate.Replace("{NOW_H}", BBDD_Origen.SQL.A_Fecha(CDate(Format(Now, "G")), True))
                 If BBDD_Origen.EjecutarSql(SqlUpdate, False) <> 0 Then Return True Else DarInformacionProceso("Fallo ejecutando " & SqlUpdate, "L")
             Else
                 Return True
@@ -840,7 +841,7 @@ Public Class ClSincro
                                     If InStr(CampoOrigen, ",") > 0 Then
                                         Dim CO() As String = CampoOrigen.Split(",")
                                         Dim CD() As String = CampoDestino.Split(",")
-                                        For N2 As Integer = 0 To UBound(CO) - 1 Step 2
+                                        For N2 As Integer = 0 To UBound(CO)
                                             Dim C_Origen As String = CD(N2)
                                             DatoValor = DR(CO(N2)).ToString
                                             If InStr(ExcluirCampos, "," & C_Origen.ToUpper & ",") > 0 Then
@@ -925,6 +926,7 @@ Public Class ClSincro
                                     CCReemplazar = False
                                 Else
                                     DarInformacionProceso("Falla y no existe:" & SqlDestino, "L")
+                                    Return "F"
                                 End If
                                 Return Ac
                             Else
