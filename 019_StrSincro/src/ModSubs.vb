@@ -104,6 +104,7 @@ Module ModSubs
                         MsgBox("Plantilla copiada: " & vbNewLine &
                                 NumeroSecciones & " secciones" & vbNewLine &
                                 NumeroObjetos & " objetos")
+                        Return True
                     Else
                         MsgBox("Error al copiar cabecera")
                     End If
