@@ -176,8 +176,11 @@ Public Class __Gadget
                 Else
                     vSqlEjecutar = Objeto.Tag.ToString
                     vSqlEjecutar = ReemplazaVariables(vSqlEjecutar)
-                    While InStr(vSqlEjecutar, "{{SQL:") > 0
-                        Dim SqlIncrustado As String = StrExtensiones.Extensiones.STR_TextoEntreTexto(vSqlEjecutar, "{{SQL:", "}}", 0)
+                    Dim vPosSql As Integer = InStr(vSqlEjecutar, "{{SQL:")
+                    While vPosSql > 0
+                        Dim vFinSql As Integer = InStr(vPosSql + 6, vSqlEjecutar, "}}")
+                        If vFinSql = 0 Then Exit While
+                        Dim SqlIncrustado As String = Mid(vSqlEjecutar, vPosSql + 6, vFinSql - vPosSql - 6)
                         Dim valorSql As String
                         Select Case SqlIncrustado
                             Case ""
@@ -185,7 +188,8 @@ Public Class __Gadget
                             Case Else
                                 valorSql = _StrDB.DimeValorCampo(SqlIncrustado)
                         End Select
-                        vSqlEjecutar = vSqlEjecutar.Replace("{{SQL:" & SqlIncrustado & "}}", valorSql)
+                        vSqlEjecutar = Left(vSqlEjecutar, vPosSql - 1) & valorSql & Mid(vSqlEjecutar, vFinSql + 2)
+                        vPosSql = InStr(vPosSql + Len(valorSql), vSqlEjecutar, "{{SQL:")
                     End While
                 End If
                 Objeto.Text = vSqlEjecutar
@@ -412,7 +416,8 @@ Public Class __Gadget
                     If NumPadre = 0 Then
                         oPadre = _Pantalla
                     Else
-                        oPadre = _Pantalla.Controls(NumPadre.ToString)
+                        Dim oEncontrados() As Control = _Pantalla.Controls.Find(NumPadre.ToString, True)
+                        If oEncontrados.Length > 0 Then oPadre = oEncontrados(0) Else oPadre = Nothing
                     End If
                     Dim ocontrolGr As Control = Nothing
                     Select Case odr("TIPO").ToString
@@ -433,7 +438,7 @@ Public Class __Gadget
                     If Not odr("COLOR_TEXTO") Is Nothing Then ocontrolGr.ForeColor = DimeColor(_StrDB.A_Integer(odr("COLOR_TEXTO")))
                     Dim vtexto As String = odr("TEXTO").ToString
                     ocontrolGr.Text = vtexto
-                    If InStr(vtexto, "{{") > 0 OrElse InStr(vtexto, "@@") > 0 Then ocontrolGr.Tag = vtexto
+                    If InStr(vtexto, "{{") > 0 OrElse InStr(vtexto, "@@") > 0 OrElse InStr(vtexto, "##") > 0 Then ocontrolGr.Tag = vtexto
                     ocontrolGr.Name = idx.ToString
                     Dim AnchorTxt As String = odr("ANCHOR").ToString.ToUpper
                     ocontrolGr.Anchor = AnchorStyles.None
