@@ -200,6 +200,10 @@ Partial Public Class FMain
             _DB = New SW.__DB(SL.__DB.TiposConexion.SqlServerClient, _CadenaCnx, "A3", Nothing, "", "", 45, "")
             If Me._DB.Conectar() Then
                 ' A non-numeric version throws here and is caught below.
+                If _A3 IsNot Nothing Then
+                    _A3.Dispose()
+                    _A3 = Nothing
+                End If
                 _A3 = New CnxNax(CInt(Me.TVersion.Text))
                 If _A3.Iniciar() Then
                     Dim Lista() As String
