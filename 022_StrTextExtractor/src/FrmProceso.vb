@@ -227,6 +227,7 @@ Public Class FrmProceso
             Dim b As Brush = Brushes.Black
 
             ' Girar los gráficos para hacer el texto vertical
+            e.Graphics.TranslateTransform(f.Height, 0)
             e.Graphics.RotateTransform(90)
 
             ' Dibujar el texto vertical en el PictureBox
@@ -309,6 +310,7 @@ Public Class FrmProceso
             ' The message list is shown whether or not anything failed. When all succeed, it
             ' follows the short OK message.
             LW.ShowDialog()
+            LW.Dispose()
 
             ' The list is refilled so FechaProcesado reflects the run just made.
             RellenaDocumentos()
@@ -386,6 +388,7 @@ Public Class FrmProceso
                 lW.NuevaLinea(contOk & " documentos" & vbCrLf & " **** " & contFail & "Fallos")
             End If
             lW.ShowDialog()
+            lW.Dispose()
 
 
         Catch ex As Exception
