@@ -14,8 +14,11 @@ Public Class __Documentos
         Dim n As Integer
         If System.IO.File.Exists(ruta) Then
             Dim pdfProc = New SW.__PdfProcessor(ruta)
-            n = pdfProc.NumeroPaginas
-            pdfProc.Cerrar()
+            Try
+                n = pdfProc.NumeroPaginas
+            Finally
+                pdfProc.Cerrar()
+            End Try
             pdfProc = Nothing
         Else
             n = 0
@@ -161,7 +164,7 @@ Public Class __Documentos
                 Dim pagDesde = Me._DB.A_Integer(plant("PaginaDesde"))
                 If pagDesde <= 0 Then pagDesde = 1
                 Dim pagHasta = Me._DB.A_Integer(plant("PaginaHasta"))
-                If pagHasta <= 0 Then pagHasta = numeroPaginas
+                If pagHasta <= 0 OrElse pagHasta > numeroPaginas Then pagHasta = numeroPaginas
                 _te.RegistrarLogLista(listaLog, "Procesando páginas independientemente desde " & pagDesde & " hasta " & pagHasta)
                 For i = pagDesde To pagHasta
                     If Procesar(idDoc, plantilla, archivo, i, fLog, listaLog) Then n += 1
