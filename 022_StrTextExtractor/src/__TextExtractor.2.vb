@@ -187,6 +187,7 @@ Partial Public Class __TextExtractor
             Dim dlg As New frmConfig(_cfg)
 
             Call dlg.ShowDialog()
+            Call dlg.Dispose()
 
             If MsgBox("¿Desea leer de nuevo la configuración?", vbYesNo) = vbYes Then
                 Call LeerConfiguracion()
@@ -352,10 +353,10 @@ Partial Public Class __TextExtractor
             nTexto = campo
         End If
 
-        ' campoInicial is the first field of an alternative chain. Reaching it again means the
-        ' fallbacks loop. This throws inside the caller's Try, which shows the error and yields
-        ' "".
-        If campoInicial = nTexto Then
+        ' campoInicial holds the fields already visited in an alternative chain, one per line.
+        ' Reaching any of them again means the fallbacks loop. This throws inside the caller's
+        ' Try, which shows the error and yields "".
+        If (vbLf & campoInicial & vbLf).Contains(vbLf & nTexto & vbLf) Then
             Throw New Exception("La definición de campos alternativos entra en bucle. Plantilla: " & plantilla & " - Campo: " & nTexto)
         End If
 
@@ -487,6 +488,8 @@ Partial Public Class __TextExtractor
 
                 If campoInicial = "" Then
                     campoInicial = nTexto
+                Else
+                    campoInicial = campoInicial & vbLf & nTexto
                 End If
 
                 texto = EvaluarCampo_P(plantilla, campoAlternativo, archivo, paginaForzada, campoInicial)
