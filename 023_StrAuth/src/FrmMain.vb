@@ -208,6 +208,8 @@ Public Class FrmMain
             If AuthNuevo.Autenticado Then
                 ' Salimos con el nuevo Auth autenticado
                 Me._AuthPadre = AuthNuevo
+                Me._AuthApp = AuthNuevo
+                Me.RellenarPie(AuthNuevo)
 
                 ' The old user's buttons and cached sessions must go before refilling;
                 ' RellenarBarraAplicaciones only appends.
@@ -407,7 +409,15 @@ Public Class FrmMain
     Friend Function LimpiarBarraAplicaciones() As Boolean
         Try
             Me.AuthInstanciados.Clear()
+            Dim ItemsApp As New List(Of BarItem)
+            For Each IAux As BarItemLink In Me.RPG_Aplicaciones.ItemLinks
+                ItemsApp.Add(IAux.Item)
+            Next
             Me.RPG_Aplicaciones.ItemLinks.Clear()
+            For Each BB As BarItem In ItemsApp
+                RemoveHandler BB.ItemClick, AddressOf itemApp_ItemClick
+                Me.Ribbon.Items.Remove(BB)
+            Next
             Return True
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
