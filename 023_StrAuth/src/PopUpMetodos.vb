@@ -70,6 +70,10 @@ Public Class PopUpMetodos
     Private Sub Bt_Aceptar_Click(sender As Object, e As EventArgs) Handles BT_Aceptar.Click
         Try
             ' EditValue comes from the Id column, which is the index into ListMethods.
+            If LUE_ListaValores.EditValue Is Nothing OrElse IsDBNull(LUE_ListaValores.EditValue) Then
+                Me.Close()
+                Exit Sub
+            End If
             Dim index As Integer = LUE_ListaValores.EditValue
             Dim met = ListMethods.ElementAt(index)
             _Metodo = met.Name
