@@ -80,7 +80,7 @@ Public Class frmAdminRamas
 
             Dim filtro As String = "{OmitirAnulados}" & vbNewLine
             'solo de mí Aplicación
-            filtro &= "AND IdAplicacion = " & _Auth.IdAplicacion
+            filtro &= "AND IdAplicacion = " & Auth.IdAplicacion
             Dim dt As DataTable = Auth.Roles.DataTable("IdRol,Rol,Nombre",
                  filtro, "{CampoCodigo}", False, False)
             'para poder me he cargado la magia del binding
@@ -248,8 +248,8 @@ Public Class frmAdminRamas
     End Sub
 
     Private Sub GuardarPermisosRolRamas(idRol As Integer, parent As DevExpress.XtraTreeList.Nodes.TreeListNode)
-        ' An exception stops the remaining siblings at this level only. Callers at higher levels
-        ' keep looping over their own nodes.
+        ' An exception stops the remaining siblings at this level and is passed up, so callers
+        ' at higher levels stop as well.
         Try
             For Each node As DevExpress.XtraTreeList.Nodes.TreeListNode In parent.Nodes
                 Dim idRama As Integer = node("Id").ToString().A_Integer()
@@ -279,7 +279,7 @@ Public Class frmAdminRamas
                 GuardarPermisosRolRamas(idRol, node)
             Next
         Catch ex As Exception
-            MostrarError(ex)
+            Throw
         End Try
     End Sub
 
