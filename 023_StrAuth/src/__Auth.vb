@@ -679,7 +679,7 @@ Partial Public Class __Auth
             sql &= "JOIN S_RolesPerfil RP ON RP.IdRol = RO.IdRol" & vbNewLine
             sql &= "JOIN S_PerfilesAplicacion PA ON PA.IdPerfilAplicacion = RP.IdPerfilAplicacion" & vbNewLine
             sql &= "JOIN S_PerfilesUsuario PU ON PU.IdPerfilAplicacion = PA.IdPerfilAplicacion " & vbNewLine
-            sql &= "JOIN S_Entornos E ON E.IdEntorno = " & Me.IdEntorno & vbNewLine
+            sql &= "JOIN S_Entornos E ON E.IdEntorno = PU.IdEntorno AND E.IdEntorno = " & Me.IdEntorno & vbNewLine
             sql &= "JOIN S_Usuarios US ON US.IdUsuario = PU.IdUsuario" & vbNewLine
             sql &= "WHERE RA.IdRama = " & idRama & vbNewLine
             sql &= "ORDER BY PA.Perfil, US.Usuario " & vbNewLine
@@ -777,6 +777,15 @@ Partial Public Class __Auth
                 ' The moved branch's descendants go through ActualizarArbolHijos after each move.
                 Ramas.ActualizarArbolHijos(IdAPegar)
             Else
+                Dim ancestro As Integer = id
+                Dim vistos As New List(Of Integer)
+                Do While ancestro > 0 AndAlso Not vistos.Contains(ancestro)
+                    If ancestro = IdAPegar Then
+                        Throw New Exception("No se puede pegar un elemento sobre uno de sus descendientes")
+                    End If
+                    vistos.Add(ancestro)
+                    ancestro = Me.DBS.A_Integer(Ramas.ValorCampo(ancestro, "IdRamaPadre"))
+                Loop
                 IdArbol = Me.DBS.A_Integer(Ramas.ValorCampo(id, "IdArbol"))
                 Ramas.Actualizar(IdAPegar, {"IdArbol", "IdRamaPadre"}, {IdArbol, id})
                 Ramas.ActualizarArbolHijos(IdAPegar)
