@@ -147,11 +147,16 @@ Partial Public Class __Auth
 
             Select Case Type_.FullName
                 Case CType(Config, Object).GetType.FullName
-                    Dim c As Object = DameInstanciaConstructor(Type_, IdFormulario, IdParametro_, AssemblyName_)
+                    ' Only child rows describe an instance of its own; without them the shared
+                    ' configuration is passed.
+                    Dim c As Object = Nothing
+                    If ParametrosFormulario.NumeroRegistros("IdPadre = " & IdParametro_) > 0 Then
+                        c = DameInstanciaConstructor(Type_, IdFormulario, IdParametro_, AssemblyName_)
+                    End If
                     If c Is Nothing Then
                         c = Config
                     End If
-                    Return Config
+                    Return c
 
                 Case (Me).GetType.FullName
                     Return Me
