@@ -165,11 +165,7 @@ Public Class __Formularios
   Public Overrides Function Borrar_C(CondicionUnica As String) As Boolean
 
     Dim id As Integer = Me.DimeId_C(CondicionUnica)
-    If BorrarParametrosFormulario(id) Then
-      MyBase.Borrar_C(CondicionUnica)
-    End If
-
-    Return MyBase.Borrar_C(CondicionUnica)
+    Return If(BorrarParametrosFormulario(id), MyBase.Borrar_C(CondicionUnica), False)
 
   End Function
 
@@ -202,7 +198,7 @@ Public Class __Formularios
 
     Try
 
-      Dim opf As New OpenFileDialog With {
+      Using opf As New OpenFileDialog With {
         .Filter = "Dll Files (*.dll)|*.dll|Exe Files (*.exe)|*.exe|All Files (*.*)|*.*"
       }
 
@@ -211,12 +207,13 @@ Public Class __Formularios
       Dim assembly As Assembly = _Auth.DameAssembly(opf.FileName)
 
       Dim defaultClass As String = ""
-      Dim popUpClase As New PopUpClases(assembly)
+      Using popUpClase As New PopUpClases(assembly)
       If popUpClase.ShowDialog <> DialogResult.OK Then Return Nothing
       defaultClass = popUpClase.Clase
+      End Using
 
       Dim defaultMethod As String = ""
-      Dim popUpMetodo As New PopUpMetodos(assembly, defaultClass)
+      Using popUpMetodo As New PopUpMetodos(assembly, defaultClass)
       If popUpMetodo.ShowDialog <> DialogResult.OK Then Return Nothing
 
       defaultMethod = popUpMetodo.Metodo
@@ -228,6 +225,8 @@ Public Class __Formularios
       }
 
       Return pantalla
+      End Using
+      End Using
 
     Catch ex As Exception
       SW.Util.MostrarError(ex)
