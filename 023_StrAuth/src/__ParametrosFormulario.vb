@@ -80,12 +80,14 @@ Public Class __ParametrosFormulario
 
   Public Overrides Function Borrar_C(CondicionUnica As String) As Boolean
 
+    Dim Hechos As String = "0"
     Dim id As Integer = Me.DimeId_C(CondicionUnica)
-    If BorrarParametrosHijos(id) Then
-      Return MyBase.Borrar_C(CondicionUnica)
-    Else
-      Return False
-    End If
+    Do While id <> 0
+      If Not BorrarParametrosHijos(id) Then Return False
+      Hechos &= "," & id.ToString
+      id = Me.DimeId_C("(" & CondicionUnica & ") AND IdParamFormulario NOT IN (" & Hechos & ")")
+    Loop
+    Return MyBase.Borrar_C(CondicionUnica)
 
   End Function
 
@@ -162,7 +164,7 @@ Public Class __ParametrosFormulario
       ' Removes the children whose Orden exceeds the current parameter count.
       Dim condi As String = "IdFormulario=" & IdFormulario.ToString & " AND IdPadre = " & Id.ToString & " AND Orden > " & Orden.ToString
 
-      _Auth.ParametrosFormulario.Borrar_Condicion(condi)
+      _Auth.ParametrosFormulario.Borrar_C(condi)
 
       If Orden > 0 Then
         ' A separate instance gets its own _baseForm. This instance keeps pointing at the parent
