@@ -63,9 +63,10 @@ Public Class __Roles
   Public Overrides Function Borrar_C(CondicionUnica As String) As Boolean
     Dim id_ = Me.DimeId_C(CondicionUnica)
     If Me.BorrarRamasRol(id_) = True Then
-      MyBase.Borrar_C(CondicionUnica)
+      Return MyBase.Borrar_C(CondicionUnica)
+    Else
+      Return False
     End If
-    Return MyBase.Borrar_C(CondicionUnica)
   End Function
 
 
