@@ -407,7 +407,7 @@ Module Comunes
                     ' For a single row "Madrid" the value becomes 7. It stays -1 when the display
                     ' column is absent or every value is null.
                     If dtValores.Columns.Contains(DisplayColumn) AndAlso Not IsDBNull(Row(DisplayColumn)) Then
-                        If Row(DisplayColumn).ToString.Length > iLongitud Then
+                        If Row(DisplayColumn).ToString.Length + 1 > iLongitud Then
                             iLongitud = Row(DisplayColumn).ToString.Length + 1
                         End If
                     End If
