@@ -168,6 +168,7 @@ Public Class FrmMaestro_Inspecciones
             Else
                 m_dtLastDesde = ce_FechaDesde.DateTime
             End If
+            Me.RellenaLista(True)
             _FechasDeteccionCambioValor = False
         End If
         _FechasValidandoEditores = False
@@ -207,6 +208,7 @@ Public Class FrmMaestro_Inspecciones
             Else
                 m_dtLastHasta = ce_FechaHasta.DateTime
             End If
+            Me.RellenaLista(True)
             _FechasDeteccionCambioValor = False
         End If
         _FechasValidandoEditores = False
