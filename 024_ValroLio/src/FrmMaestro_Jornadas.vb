@@ -102,7 +102,7 @@ Public Class FrmMaestro_Jornadas
         Try
             ' If Tag does not convert, the error is swallowed and the panel keeps the layout set
             ' in Load.
-            DckPnl_Filtros.Dock = CInt(DckPnl_Filtros.Tag)
+            If DckPnl_Filtros.Tag IsNot Nothing Then DckPnl_Filtros.Dock = CInt(DckPnl_Filtros.Tag)
 
         Catch ex As Exception
         End Try
@@ -159,6 +159,7 @@ Public Class FrmMaestro_Jornadas
 
             End If
             ' cambiar rango guarda al salir
+            RellenaLista(True)
 
             _FechasDeteccionCambioValor = False
         End If
@@ -209,6 +210,7 @@ Public Class FrmMaestro_Jornadas
 
             End If
             ' cambiar rango guarda al salir
+            RellenaLista(True)
 
             _FechasDeteccionCambioValor = False
         End If
