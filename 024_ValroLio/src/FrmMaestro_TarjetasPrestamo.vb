@@ -136,6 +136,7 @@ Public Class FrmMaestro_TarjetasPrestamo
             Else
                 m_dtLastDesde = ce_FechaDesde.DateTime
             End If
+            RellenaLista(True)
             _FechasDeteccionCambioValor = False
         End If
         _FechasValidandoEditores = False
@@ -184,6 +185,7 @@ Public Class FrmMaestro_TarjetasPrestamo
                 m_dtLastHasta = ce_FechaHasta.DateTime
 
             End If
+            RellenaLista(True)
 
             _FechasDeteccionCambioValor = False
         End If
