@@ -402,7 +402,7 @@ Partial Public Class __Jornadas
         ' nvarchar(2048) because SQL Server requires matching column types, and longer paths are
         ' cut off. For root A with child B, Ruta is '/A/B' and RutaOrd is '1 - A / 2 - B', taking
         ' Orden 1 and 2. Hijos for A is 'A','B': the node itself plus every node whose Ruta starts
-        ' with its own, ready for an IN list.
+        ' with its own followed by '/', ready for an IN list.
         sSQL = "WITH ARBOL AS (
 SELECT 0 NivelRama
 	  ,E.Padre
@@ -430,7 +430,7 @@ SELECT Estructura
        ,RutaOrd
        ,NivelRama
        ,Orden
-       ,(SELECT CONCAT('''', STRING_AGG(Estructura, ''','''), '''') FROM ARBOL A1 WHERE A1.RUTA LIKE CONCAT(A.RUTA, '%')) AS Hijos
+       ,(SELECT CONCAT('''', STRING_AGG(Estructura, ''','''), '''') FROM ARBOL A1 WHERE A1.RUTA = A.RUTA OR A1.RUTA LIKE CONCAT(A.RUTA, '/%')) AS Hijos
  FROM ARBOL A
 ORDER BY NivelRama, RutaOrd, Padre, Orden
 OPTION(MAXRECURSION 0)"
@@ -438,6 +438,7 @@ OPTION(MAXRECURSION 0)"
         dt = _Jornadas.DB.DataTable(sSQL)
       Catch ex As Exception
         dt = Nothing
+        Log.LogError("DatosComboSeleccion - Error", ex)
       End Try
       Return dt
     End Function
