@@ -80,6 +80,7 @@ Public Class __Inspecciones
 				End If
 				Return dt
 			Catch ex As Exception
+				SW.Util.MostrarError(ex, "")
 				Return Nothing
 			End Try
 		End Function
@@ -242,7 +243,8 @@ Public Class __Inspecciones
 				.StrLayout.MarcarNoHayCambios()
 			End With
 		Catch ex As Exception
-
+			SW.Util.MostrarError(ex, "")
+			Return False
 		End Try
 		Return True
 	End Function
@@ -478,7 +480,10 @@ Public Class __Inspecciones
 		Return frm
 	End Function
 	Public Overrides Function WinForm_Maestro(Optional formPadre As Form = Nothing, Optional filtro As String = "", Optional forzarReinicio As Boolean = False) As FMaestro
-		_FrmMaestro = WinForm_BaseForm(formPadre, filtro, forzarReinicio)
+		Dim frm As FrmMaestro_Inspecciones = WinForm_BaseForm(formPadre, filtro, forzarReinicio)
+		If frm Is Nothing Then Return Nothing
+		If frm Is _FrmMaestro Then Return _FrmMaestro
+		_FrmMaestro = frm
 		AddHandler _FrmMaestro.FormClosing, AddressOf FrmMaestro_FormClosing
 		AddHandler _FrmMaestro.SelectionChanged, AddressOf FrmMaestro_SelectionChanged
 
@@ -627,7 +632,14 @@ Public Class __Inspecciones
 					If dRowIn Is Nothing Then
 						' Nuevo catches its own errors and then returns Nothing, which converts to
 						' 0. That makes bRet False and throws, which rolls back the whole day.
-						Dim IDIn As Integer = CInt(Nuevo(Campos, Valores))
+						Dim fEdicionAbierta As NorsaNia.FEdicion = _FEdicion
+						_FEdicion = Nothing
+						Dim IDIn As Integer
+						Try
+							IDIn = CInt(Nuevo(Campos, Valores))
+						Finally
+							_FEdicion = fEdicionAbierta
+						End Try
 						bRet = (IDIn <> 0)
 					End If
 
