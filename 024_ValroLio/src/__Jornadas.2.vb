@@ -341,9 +341,9 @@ Partial Public Class __Jornadas
         Dim barraProgreso As XF_BarraProgreso = Nothing
         Try
             If _FrmMaestroJornadas.Seleccion() IsNot Nothing Then
-                ' A single selected row is handed to the current-row handler, which reads
-                ' FilaActual and not the selected row.
-                If _FrmMaestroJornadas.Seleccion().Rows.Count = 1 Then
+                ' A single selected row that is also the focused row is handed to the current-row
+                ' handler, which reads FilaActual. Otherwise it goes through the batch path below.
+                If _FrmMaestroJornadas.Seleccion().Rows.Count = 1 AndAlso _FrmMaestroJornadas.FilaActual() IsNot Nothing AndAlso DB.A_Integer(_FrmMaestroJornadas.Seleccion().Rows(0)(CampoId)) = DB.A_Integer(_FrmMaestroJornadas.FilaActual(CampoId)) Then
                     BBI_Actual_Reprocesar_ItemClick(sender, e)
                 Else
                     Dim respuesta As DialogResult
@@ -418,7 +418,7 @@ Partial Public Class __Jornadas
         Dim barraProgreso As XF_BarraProgreso = Nothing
         Try
             If _FrmMaestroJornadas.Seleccion() IsNot Nothing Then
-                If _FrmMaestroJornadas.Seleccion().Rows.Count = 1 Then
+                If _FrmMaestroJornadas.Seleccion().Rows.Count = 1 AndAlso _FrmMaestroJornadas.FilaActual() IsNot Nothing AndAlso DB.A_Integer(_FrmMaestroJornadas.Seleccion().Rows(0)(CampoId)) = DB.A_Integer(_FrmMaestroJornadas.FilaActual(CampoId)) Then
                     BBI_Actual_MarcarDefinitivo_ItemClick(sender, e)
                 Else
                     Dim respuesta As DialogResult
@@ -475,7 +475,7 @@ Partial Public Class __Jornadas
         Dim barraProgreso As XF_BarraProgreso = Nothing
         Try
             If _FrmMaestroJornadas.Seleccion() IsNot Nothing Then
-                If _FrmMaestroJornadas.Seleccion().Rows.Count = 1 Then
+                If _FrmMaestroJornadas.Seleccion().Rows.Count = 1 AndAlso _FrmMaestroJornadas.FilaActual() IsNot Nothing AndAlso DB.A_Integer(_FrmMaestroJornadas.Seleccion().Rows(0)(CampoId)) = DB.A_Integer(_FrmMaestroJornadas.FilaActual(CampoId)) Then
                     BBI_Actual_MarcarPendiente_ItemClick(sender, e)
                 Else
                     Dim respuesta As DialogResult
