@@ -21,7 +21,7 @@ Partial Public Class __Jornadas
                     Exit For
                 End If
             Next
-            DB.Transaccion("C")
+            DB.Transaccion(If(resultado, "C", "R"))
         Catch ex As Exception
             DB.Transaccion("R")
             Throw ex
@@ -87,8 +87,9 @@ Partial Public Class __Jornadas
             Dim hs As Date = Campos.fGetValue(_row, "CalendarioHasta", New Date(Now.Year, Now.Month, Now.Day, 17, 45, 0))
             If Comunes.PedirRangoFechas(ds, hs, "Indique el nuevo horario", "g", True) Then
                 Cursor.Current = Cursors.WaitCursor
-                Me.ModificarHorario(Seleccion_, ds, hs)
+                Dim modificado As Boolean = Me.ModificarHorario(Seleccion_, ds, hs)
                 _FrmMaestroJornadas.RellenaLista(True)
+                If modificado = False Then Throw New Exception("Error al modificar el horario.")
                 Cursor.Current = Cursors.Default
                 Comunes.DarMensaje(caption, "Horario modificado con éxito.", opcionesDialog, SystemIcons.Information)
             Else
@@ -302,6 +303,12 @@ Partial Public Class __Jornadas
         _BBI_Seleccion_Reprocesar = Nothing
         RemoveHandler _BBI_Seleccion_MarcarDefinitivo.ItemClick, AddressOf BBI_Seleccion_MarcarDefinitivo_ItemClick
         _BBI_Seleccion_MarcarDefinitivo = Nothing
+        RemoveHandler _BBI_Actual_MarcarPendiente.ItemClick, AddressOf BBI_Actual_MarcarPendiente_ItemClick
+        _BBI_Actual_MarcarPendiente = Nothing
+        RemoveHandler _BBI_Seleccion_MarcarPendiente.ItemClick, AddressOf BBI_Seleccion_MarcarPendiente_ItemClick
+        _BBI_Seleccion_MarcarPendiente = Nothing
+        RemoveHandler _BBI_ModificarHorario.ItemClick, AddressOf BBI_ModificarHorario_ItemClick
+        _BBI_ModificarHorario = Nothing
         ' These two removals use _FrmMaestroJornadas, so clearing it must stay the last step.
         RemoveHandler _FrmMaestroJornadas.FormClosing, AddressOf FrmMaestroJornadas_FormClosing
         RemoveHandler _FrmMaestroJornadas.SelectionChanged, AddressOf FrmMaestroJornadas_SelectionChanged
@@ -357,9 +364,13 @@ Partial Public Class __Jornadas
     Public Overrides Function WinForm_Maestro(Optional ByVal formPadre As Global.System.Windows.Forms.Form = Nothing,
             Optional ByVal filtro As String = "",
             Optional ByVal forzarReinicio As Boolean = False) As NorsaNia.FMaestro
-        _FrmMaestroJornadas = Me.WinForm_MaestroJornadas(formPadre,
-                                                         filtro,
-                                                         forzarReinicio)
+        Dim frm As FrmMaestro_Jornadas = Me.WinForm_MaestroJornadas(formPadre,
+                                                                    filtro,
+                                                                    forzarReinicio)
+        If frm Is Nothing Then Return Nothing
+        ' A reused form already has its handlers and buttons.
+        If frm Is _FrmMaestroJornadas Then Return frm
+        _FrmMaestroJornadas = frm
         AddHandler _FrmMaestroJornadas.FormClosing, AddressOf FrmMaestroJornadas_FormClosing
         AddHandler _FrmMaestroJornadas.SelectionChanged, AddressOf FrmMaestroJornadas_SelectionChanged
 
