@@ -228,8 +228,8 @@ Partial Public Class __Jornadas
                                 Else
                                     ' A workday already EnProceso is reused as it is. Any other
                                     ' state, such as Pendiente, is moved back to EnProceso, and
-                                    ' its previous clock-in detail and Marcajes errors are deleted
-                                    ' so reprocessing does not duplicate them.
+                                    ' its previous clock-in and access detail and Marcajes errors
+                                    ' are deleted so reprocessing does not duplicate them.
                                     If EstadoJornada <> CType(EnumEstados.EnProceso, EnumStringType).ToString() Then
                                         Log.LogInfo($"{Action} - Se cambia la jornada del empleado {A_SQL(DB, IdProductor)} y fecha {A_SQL(DB, Fecha)} al estado {A_SQL(DB, CType(EnumEstados.EnProceso, EnumStringType).ToString())} para poder procesarla (IdJornada = {A_SQL(DB, IdJornada)})")
                                         CambiarEstado(IdJornada, EnumEstados.EnProceso)
@@ -237,6 +237,9 @@ Partial Public Class __Jornadas
                                         Log.LogInfo($"{Action} - Se borran los registros de {A_SQL(DB, JornadaMarcajes.Tabla)} asociados a la jornada {A_SQL(DB, IdJornada)}")
                                         Condicion = $"IdJornada = {DB.A_Texto(IdJornada)}"
                                         DB.EjecutarSql($"DELETE T FROM {JornadaMarcajes.Tabla} T WHERE {Condicion}")
+
+                                        Log.LogInfo($"{Action} - Se borran los registros de {A_SQL(DB, JornadaAccesos.Tabla)} asociados a la jornada {A_SQL(DB, IdJornada)}")
+                                        DB.EjecutarSql($"DELETE T FROM {JornadaAccesos.Tabla} T WHERE {Condicion}")
 
                                         Log.LogInfo($"{Action} - Se borran los registros de {A_SQL(DB, Errores.Tabla)} del tipo {A_SQL(DB, CType(__Errores.EnumCodigos.Marcajes, EnumStringType).ToString())} asociados a la jornada {A_SQL(DB, IdJornada)}")
                                         ' This extends the IdJornada condition built just above,
@@ -406,9 +409,9 @@ Partial Public Class __Jornadas
                             Accesos.Actualizar(AccesoSalida, {"IdJornada", "FechaJornada", "Estado"}, {IdJornada, Fecha, CType(__Accesos.EnumEstados.EnProceso, EnumStringType).ToString()})
 
                             Log.LogInfo($"{Action} - Se actualizan al estado {A_SQL(DB, CType(__Accesos.EnumEstados.Ko, EnumStringType).ToString())} los accesos en estado {A_SQL(DB, CType(__Accesos.EnumEstados.Insertado, EnumStringType).ToString())} con Empleado = {A_SQL(DB, IdProductor)} y Fecha_Hora between {DB.SQL.A_Fecha(FechaEntrada, True)} and {DB.SQL.A_Fecha(FechaSalida, True)}")
-                            Condicion = $"Empresa = {DB.A_Texto(IdEmpresa)} AND Productor = {DB.SQL.PonComillas(IdProductor)} AND Estado = {DB.SQL.PonComillas(CType(__Marcajes.EnumEstados.Insertado, EnumStringType).ToString())} AND DATEADD(day, 0, DATEDIFF(day, 0, Fecha)) + DATEADD(day, 0 - DATEDIFF(day, 0, Hora), Hora) BETWEEN {DB.SQL.A_Fecha(FechaEntrada, True)} AND {DB.SQL.A_Fecha(FechaSalida, True)} AND FechaAnulacion IS NULL"
-                            sSql = $"IdJornada = {DB.A_Texto(IdJornada)}, FechaJornada = {DB.SQL.A_Fecha(Fecha)}, Estado = {DB.SQL.PonComillas(CType(__Marcajes.EnumEstados.Ko, EnumStringType).ToString())}"
-                            DB.EjecutarSql($"UPDATE {Marcajes.Tabla} SET {sSql} WHERE {Condicion}")
+                            Condicion = $"Empresa = {DB.A_Texto(IdEmpresa)} AND Productor = {DB.SQL.PonComillas(IdProductor)} AND Estado = {DB.SQL.PonComillas(CType(__Accesos.EnumEstados.Insertado, EnumStringType).ToString())} AND DATEADD(day, 0, DATEDIFF(day, 0, Fecha)) + DATEADD(day, 0 - DATEDIFF(day, 0, Hora), Hora) BETWEEN {DB.SQL.A_Fecha(FechaEntrada, True)} AND {DB.SQL.A_Fecha(FechaSalida, True)} AND FechaAnulacion IS NULL"
+                            sSql = $"IdJornada = {DB.A_Texto(IdJornada)}, FechaJornada = {DB.SQL.A_Fecha(Fecha)}, Estado = {DB.SQL.PonComillas(CType(__Accesos.EnumEstados.Ko, EnumStringType).ToString())}"
+                            DB.EjecutarSql($"UPDATE {Accesos.Tabla} SET {sSql} WHERE {Condicion}")
 
                             IdAccesoEntrada = AccesoEntrada
                         End If
