@@ -295,6 +295,7 @@ Partial Public Class __Jornadas
                               A_SQL(DB, sEmplJornadaTipo)))
 
                   Actualizar(iId, aFields, aValues, Nothing, "", False, False, True)
+                  oJornada = Me.DataRow(iId)
 
                 End If
 
