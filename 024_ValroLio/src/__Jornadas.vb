@@ -375,6 +375,9 @@ Partial Public Class __Jornadas
     ''' <summary>
     ''' This is used for days with no non-annulled turnstile access for that employee and Fecha.
     ''' The NOT EXISTS test is per day, so a mixed range can need both queries.
+    ''' An entry-to-exit pair may span midnight and counts for the exit's day. Any other pair counts
+    ''' only within one day, and an exit-to-entry pair there is a break only when that exit closes a
+    ''' stretch begun the same day, so a night shift's morning exit and evening entry are no break.
     ''' </summary>
     Private Const _sSqlMarcajesSinAcceso As String = "WITH MARCAJES AS
   (
@@ -385,6 +388,7 @@ Partial Public Class __Jornadas
           ,LAG(Terminal, 1, NULL) OVER (PARTITION BY Empresa, Productor ORDER BY Empresa, Productor, Fecha_Hora) AS Terminal_Ant
           ,LAG(TipoMov, 1, NULL) OVER (PARTITION BY Empresa, Productor ORDER BY Empresa, Productor, Fecha_Hora) AS TipoMov_Ant
           ,LAG(Fecha, 1, NULL) OVER (PARTITION BY Empresa, Productor ORDER BY Empresa, Productor, Fecha_Hora) AS Fecha_Ant
+          ,LAG(Fecha, 2, NULL) OVER (PARTITION BY Empresa, Productor ORDER BY Empresa, Productor, Fecha_Hora) AS Fecha_Ant2
           ,LAG(Fecha_Hora, 1, NULL) OVER (PARTITION BY Empresa, Productor ORDER BY Empresa, Productor, Fecha_Hora) AS Fecha_Hora_Ant
           ,IdMarcaje
           ,Terminal
@@ -418,8 +422,7 @@ Partial Public Class __Jornadas
           ,MAX(REPLACE(CONVERT(varchar,Fecha_Hora, 20),'-','/') + '-' + CONVERT(varchar,IdMarcaje)) OVER (PARTITION BY Empresa, Productor, Fecha) AS Max_IdMarcaje_Salida
           ,MAX(REPLACE(CONVERT(varchar,Fecha_Hora, 20),'-','/') + '-' + CONVERT(varchar,Terminal)) OVER (PARTITION BY Empresa, Productor, Fecha) AS Max_Terminal_Salida
      FROM MARCAJES j
-    WHERE TipoMov_Ant = 'E'
-      AND TipoMov = 'S'
+    WHERE ((TipoMov_Ant = 'E' AND TipoMov = 'S') OR (Fecha_Ant = Fecha AND (NOT (TipoMov_Ant = 'S' AND TipoMov = 'E') OR Fecha_Ant2 = Fecha)))
       AND Fecha BETWEEN {Desde} AND {Hasta}
   )
 SELECT Empresa

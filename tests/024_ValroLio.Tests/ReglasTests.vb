@@ -38,9 +38,10 @@ Public Class ReglasTests
             j = Dia(b, "E001", b.Lunes.AddDays(1), "08:00", "12:00", "12:30", "16:30")
             Assert.Equal("Definitivo", j("Estado"))
             Assert.Equal(8D, CDec(j("HorasJornada")))
-            ' Without turnstile accesses only entry-to-exit pairs are read, so the break is not a rest period.
+            ' Without turnstile accesses the exit-to-entry pair of the same day is the break.
             Assert.Equal(2, CInt(j("NumTramos")))
-            Assert.Equal(0D, CDec(j("HorasDescanso")))
+            Assert.Equal(1, CInt(j("NumDescansos")))
+            Assert.Equal(0.5D, CDec(j("HorasDescanso")))
             Assert.Equal("Teletrabajo", j("Motivo"))
         End Using
     End Sub
