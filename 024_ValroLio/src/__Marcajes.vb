@@ -494,7 +494,7 @@ Public Class __Marcajes
                     If drExistente Is Nothing Then
                         ' Nuevo returns Nothing when it fails, and CInt(Nothing) is 0, which is
                         ' treated as a failure here.
-                        Dim idNuevo As Integer = CInt(Nuevo(camposMarcaje, valoresMarcaje, Nothing))
+                        Dim idNuevo As Integer = CInt(MyBase.Nuevo(camposMarcaje, valoresMarcaje, Nothing))
                         resultado = idNuevo <> 0
                     End If
                     If Not resultado Then Throw New Exception("Error al procesar el marcaje de Advaced número = " & DB.A_Texto(idMarcajeAdv, "") & ".")
