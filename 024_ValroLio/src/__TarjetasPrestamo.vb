@@ -84,8 +84,8 @@ Public Class __TarjetasPrestamo
     End Function ' WinForm_EdicionRelleno
 
     Private Sub FEdicion_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
-        RemoveHandler _FEdicion.FormClosing, AddressOf FEdicion_FormClosing
-        _FEdicion = Nothing
+        RemoveHandler DirectCast(sender, NorsaNia.FEdicion).FormClosing, AddressOf FEdicion_FormClosing
+        If _FEdicion Is sender Then _FEdicion = Nothing
     End Sub
 
 #Region "Maestro"
@@ -354,7 +354,11 @@ Public Class __TarjetasPrestamo
 
     Public Overrides Function WinForm_Maestro(Optional formPadre As Form = Nothing, Optional filtro As String = "", Optional forzarReinicio As Boolean = False) As NorsaNia.FMaestro
         ' Assigned first because the handlers and buttons below are attached through this field.
-        _FMaestroTarjetasPrestamo = WinForm_MaestroTarjetasPrestamo(formPadre, filtro, forzarReinicio)
+        Dim F As FrmMaestro_TarjetasPrestamo = WinForm_MaestroTarjetasPrestamo(formPadre, filtro, forzarReinicio)
+        If F Is Nothing Then Return Nothing
+        ' A reused form already has its handlers and buttons.
+        If F Is _FMaestroTarjetasPrestamo Then Return F
+        _FMaestroTarjetasPrestamo = F
         AddHandler _FMaestroTarjetasPrestamo.FormClosing, AddressOf FMaestroTarjetasPrestamo_FormClosing
         AddHandler _FMaestroTarjetasPrestamo.SelectionChanged, AddressOf FrmMaestroTarjetasPrestamo_SelectionChanged
 
