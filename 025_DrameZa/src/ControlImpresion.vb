@@ -262,9 +262,12 @@ Public Class ControlImpresion
                 ' collection's connection.
                 Forma = New FEstadoImpresion(_ColDocs, configuracion, SL.__DB.TiposConexion.SQLServer)
 
-                Forma.ZI_ImprimirInformes()
-                ' The status form is only used for this run and is disposed right after printing.
-                Forma.Dispose()
+                Try
+                    Forma.ZI_ImprimirInformes()
+                Finally
+                    ' The status form is only used for this run and is disposed right after printing.
+                    Forma.Dispose()
+                End Try
 
 
                 ' The mail window opens only when both GenerarPdf and EnviarMailPdf are set, with
@@ -753,16 +756,15 @@ Public Class ControlImpresion
 
 
                                     F.NuevaLinea(Format(Now, "dd/MM/yyyy HH:mm:ss") & " - IMPORTANDO ARCHIVO: " & archivo)
-                                    ' The code is appended to RespInforme whether or not the
-                                    ' import succeeded. A failed import does not change Resp.
+                                    ' The code is appended to RespInforme only when the
+                                    ' import succeeded. A failed import sets Resp to False.
                                     If DB.DataSetImportarDatos(DS, F) Then
                                         F.NuevaLinea("Importacion correcta ")
                                         If RespInforme <> "" Then RespInforme &= ";"
                                         RespInforme &= CodInforme
                                     Else
                                         F.NuevaLinea("Error importando datos " & CodInforme)
-                                        If RespInforme <> "" Then RespInforme &= ";"
-                                        RespInforme &= CodInforme
+                                        Resp = False
                                     End If
 
 
