@@ -119,6 +119,7 @@ Partial Public Class FEstadoImpresion
                 Select Case _InformeActual.Motor
                     Case "DX"
                         Dim psys As New DevExpress.XtraPrinting.PrintingSystem
+                        Try
                         PSettings = New Printing.PrinterSettings
                         AplicarConfiguracionImpresora(_InformeActual, psys)
                         ' Stops the print-time warning that zero margins would otherwise raise.
@@ -155,7 +156,10 @@ Partial Public Class FEstadoImpresion
                         Else
                             psys.Print()
                         End If
-                        psys = Nothing
+                        Finally
+                            If Not (_Configuracion.VistaPrevia AndAlso _Configuracion.VistaPreviaNoModal AndAlso Not _Configuracion.GenerarPdf) Then psys.Dispose()
+                            psys = Nothing
+                        End Try
                     Case "IS"
                         If _Configuracion.GenerarPdf Then
                             MsgBox("No disponible la generación de PDF en informes tipo VS")
@@ -186,6 +190,7 @@ Partial Public Class FEstadoImpresion
                                 Dim rect As New Rectangle(0, 0, 100, 100)
                                 Dim e As New System.Drawing.Printing.PrintPageEventArgs(g, rect, rect, New System.Drawing.Printing.PageSettings)
                                 pd_PrintPage(Nothing, e)
+                                g.Dispose()
                             Else
                                 Dim pvd As New PrintPreviewDialog
                                 pvd.Document = pd
@@ -199,6 +204,8 @@ Partial Public Class FEstadoImpresion
                                 pvd.StartPosition = FormStartPosition.CenterParent
                                 pvd.WindowState = FormWindowState.Maximized
                                 pvd.ShowDialog()
+                                pvd.Dispose()
+                                pd.Dispose()
                             End If
                         Else
                             pd.Print()
