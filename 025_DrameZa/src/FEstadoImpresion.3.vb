@@ -175,7 +175,7 @@ Partial Public Class FEstadoImpresion
                             Dim Y_Rep As Double = 0.0
                             If CampoUnico <> "" And Lineas Then
                                 LineaAct = fila(CampoUnico).ToString()
-                                If i > 1 Then
+                                If i > LIni Then
                                     If LineaAct = LineaAnt Then
                                         EsRepe = True
                                     End If
