@@ -93,6 +93,7 @@ Partial Public Class FEstadoImpresion
                                     _ImRueda_0.Visible = True
                                     _ImRueda_0.Refresh()
                             End Select
+                            _EstadoRueda = (_EstadoRueda + 1) Mod 4
                         End If
                     End If
 
@@ -305,9 +306,9 @@ Partial Public Class FEstadoImpresion
                             NMC = .Valor
 
                             'Sustituimos posibles variables (§t01, §01... )
-                            CampoAMostrar = ReemplazaVariablesTexto(CampoAMostrar, _VarsT)
+                            NMC = ReemplazaVariablesTexto(NMC, _VarsT)
                             'Sustituimos posibles variables (§01...)
-                            CampoAMostrar = ReemplazaVariablesNumericas(CampoAMostrar, _VarsN, X1, Y1, X2, Y2)
+                            NMC = ReemplazaVariablesNumericas(NMC, _VarsN, X1, Y1, X2, Y2)
                             'Sustituimos posibles variables del programa
                             NMC = ReemplazaVariablesPrograma(NMC, Variables, _InformeActual, _Inf_CopiaActual, DB.TipoConexion)
 
@@ -400,7 +401,7 @@ Partial Public Class FEstadoImpresion
                                             NuevoCampo = DR.Item(Campo).ToString
                                         End If
                                     End If
-                                    SQL = SQL.Replace("{{" & NMC & "}}", NuevoCampo)
+                                    SQL = SQL.Replace("{{" & NMC & "}}", NuevoCampo.Replace("'", "''"))
                                 Else
                                     Exit For
                                 End If
@@ -611,6 +612,7 @@ Partial Public Class FEstadoImpresion
                                 Dim C1 As String = CampoAMostrar
                                 Dim Y As Double = Y1
                                 Dim Cuenta_MLC As Integer = 0
+                                Incrementador = 0
                                 Do While C1 <> ""
                                     Cuenta_MLC += 1
                                     Dim TextoLinea As String
@@ -651,10 +653,12 @@ Partial Public Class FEstadoImpresion
             IncY = IncY + Incremento
 
             Pincel.Dispose()
+            Brocha.Dispose()
             Return ObjetosImpresos
 
         Catch ex As Exception
             Pincel.Dispose()
+            Brocha.Dispose()
             MostrarError(ex, "Imprimiendo objetos:" & vbNewLine & "Sección:" & Seccion)
         End Try
     End Function
