@@ -774,11 +774,13 @@ Partial Public Class FEstadoImpresion
             IncY += CSng(incY_objeto) 'le doy el incremento de Y entodo el modulo
 
             objpen.Dispose()
+            objbrush.Dispose()
 
             Return n_objetos_en_esta_seccion
         Catch ex As Exception
 
             objpen.Dispose()
+            objbrush.Dispose()
             MostrarError(ex, "Imprimiendo objetos:" & vbNewLine & "Sección:" & Seccion)
 
         End Try
