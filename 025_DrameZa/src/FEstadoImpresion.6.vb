@@ -125,7 +125,7 @@ Partial Public Class FEstadoImpresion
         PS.Graph.DefaultBrickStyle = New BrickStyle(BorderSide.None, 1, Color.Black, Color.Transparent, Color.Black, PieFont, New BrickStringFormat(StringAlignment.Center, StringAlignment.Center))
         ' Zero width together with AutoWidth lets each brick size itself to its text.
         Dim RectPie As RectangleF = New RectangleF(0, 0, 0, PieFont.Height + 2)
-        kkkkk_DrawBrick(PS, "TextBrick", New Object(,) {{"PageInfo", PageInfo.NumberOfTotal}, {"Format", TextoPie}, {"Alignment", BrickAlignment.Far}, {"AutoWidth", True}}, RectPie)
+        kkkkk_DrawBrick(PS, "PageInfoBrick", New Object(,) {{"PageInfo", PageInfo.NumberOfTotal}, {"Format", TextoPie}, {"Alignment", BrickAlignment.Far}, {"AutoWidth", True}}, RectPie)
         kkkkk_DrawBrick(PS, "PageInfoBrick", New Object(,) {{"PageInfo", PageInfo.DateTime}, {"Alignment", BrickAlignment.Near}, {"AutoWidth", True}}, RectPie)
     End Sub
 
