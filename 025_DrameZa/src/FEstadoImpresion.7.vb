@@ -223,7 +223,7 @@ Partial Public Class FEstadoImpresion
                             ' printed. The previous value is still updated for skipped rows.
                             If CampoUnico <> "" And Lineas Then
                                 ValorCampoUnico = Row(CampoUnico).ToString
-                                If Fila > 1 AndAlso ValorCampoUnico = ValorCampoUnicoAnterior Then Repetida = True
+                                If Fila > FilaIni AndAlso ValorCampoUnico = ValorCampoUnicoAnterior Then Repetida = True
                             End If
 
                             If Not Repetida Then
