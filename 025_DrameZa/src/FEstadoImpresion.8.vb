@@ -137,6 +137,7 @@ Partial Public Class FEstadoImpresion
                     If _Configuracion.MostrarEstado Then
                         LImpresora.Text = ImpresoraNuevaBuscar
                     End If
+                    If Motor = "DX" Then Return True
 
                 End If
             End With
@@ -209,6 +210,7 @@ Partial Public Class FEstadoImpresion
                 FileClose(Fich)
                 Call SW.Impresora.Mostrar(PSettings)
                 Imp = PSettings.PrinterName
+                PonerImpresoraPredeterminada(PSettings, Imp)
                 If PSettings.PrinterName <> Imp And Imp <> "" Then
                     MsgBox("Impresora elegida:- " & Imp & vbCrLf & "Impresora real: " & PSettings.PrinterName)
                 End If
@@ -327,7 +329,7 @@ Partial Public Class FEstadoImpresion
         End Try
     End Function
 
-    Private Sub FEImpr_FormClosed(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub FEImpr_FormClosed(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Answering No leaves EstoyImprimiendo and the current report untouched.
             If EstoyImprimiendo And _Configuracion.MostrarEstado Then
@@ -336,6 +338,7 @@ Partial Public Class FEstadoImpresion
                 If MsgBox("¿Desea cancelar la impresión?", vbYesNo) = vbYes Then
                 Else
                     Windows.Forms.Cursor.Current = Cursors.WaitCursor
+                    e.Cancel = True
                     Exit Sub
                 End If
             End If
