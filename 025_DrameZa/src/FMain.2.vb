@@ -147,7 +147,7 @@ Partial Public Class FMain
     Private Sub BInformeImprimir_Click(sender As System.Object, e As System.EventArgs) Handles BInformeImprimir.Click, MeImprimir.Click
 
         Try
-            ImprimirInforme(False, True)
+            ImprimirInforme(False, False)
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
@@ -628,6 +628,7 @@ Partial Public Class FMain
                 ' An empty format from the dialog means the user cancelled.
                 If Informe = "" Then
                     Util.DarMensaje("Cancelado")
+                    f.Dispose()
                     Exit Function
                 End If
                 f.Dispose()
