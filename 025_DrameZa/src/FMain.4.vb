@@ -107,7 +107,7 @@ Partial Public Class FMain
             ' The condition and the report's code are taken before InformeCerrar clears Infor.
             Dim sWhere As String = Infor.DimeCondicionInforme("")
             Dim Informe As String = Infor.Informe
-            InformeCerrar()
+            If Not InformeCerrar() Then Exit Function
             ' Child tables are emptied before ZI_INFORMES. Only the final delete decides the
             ' result.
             _db.EjecutarSql("DELETE FROM ZI_VARIABLES WHERE " & sWhere, False)
@@ -176,9 +176,9 @@ Partial Public Class FMain
                         ' the section's Tablas, and if that is empty, from the tables part of its
                         ' ISql.
                         If DT Is Nothing OrElse DT.Rows.Count = 0 Then
-                            Tablas = Infor.ColSecciones(_SeccionActual).Tablas
+                            Tablas = Infor.ColSecciones("S" & _SeccionActual).Tablas
                             If Tablas = "" Then
-                                ISql = Infor.ColSecciones(_SeccionActual).ISql
+                                ISql = Infor.ColSecciones("S" & _SeccionActual).ISql
                                 Dim F As String = ""
                                 Dim W As String = ""
                                 Dim Gr As String = ""
@@ -209,6 +209,7 @@ Partial Public Class FMain
                     ' Es un campo calculado. Hay que pasarle lo que calcula
                     If valor = "" Then
                         If SW.Util.StrInputBox("Instrucción SQL que genera el campo calculado:", valor, False, False, "", False, True, False, False) = False Then
+                            Exit Function
                         End If
                     End If
             End Select
@@ -407,7 +408,9 @@ Partial Public Class FMain
                     ' millimetres only after them, for the object preview that uses report
                     ' coordinates.
                     e.Graphics.PageUnit = GraphicsUnit.Millimeter
-                    DibujaObjeto(e.Graphics, _ob.Tipo, _ob.X1, _ob.Y1, _ob.X2, _ob.Y2, Color.Red, Color.Red, "...", _ob.Orden, ChVerOrden.Checked, New Font("Courier New", 9, FontStyle.Regular), 1, "", 0, _ob.Giro, True, False, False)
+                    Using FuenteOb As New Font("Courier New", 9, FontStyle.Regular)
+                        DibujaObjeto(e.Graphics, _ob.Tipo, _ob.X1, _ob.Y1, _ob.X2, _ob.Y2, Color.Red, Color.Red, "...", _ob.Orden, ChVerOrden.Checked, FuenteOb, 1, "", 0, _ob.Giro, True, False, False)
+                    End Using
                 End If
             End If
         Catch ex As Exception
