@@ -242,6 +242,11 @@ Partial Public Class FMain
         Try
             Dim CodFinal As String = InputBox("Código final del informe")
             If CodFinal <> "" Then
+                Dim dc As Object() = _db.DimeValorCampos("SELECT NOMBRE FROM ZI_INFORMES WHERE INFORME=" & _db.SQL.PonComillas(CodFinal))
+                If dc IsNot Nothing Then
+                    MsgBox("EL INFORME " & dc(0).ToString & " YA TIENE EL CODIGO " & CodFinal)
+                    Exit Sub
+                End If
                 ' All six tables are renamed inside one transaction ("B" begins, "C" commits, "R"
                 ' in the handler rolls back), so a failure leaves the old code everywhere.
                 _db.Transaccion("B")
@@ -350,6 +355,7 @@ Partial Public Class FMain
             If _SeccionActual > 0 Then
                 Dim objeto As New FrmSeccion(Infor, _SeccionActual)
                 objeto.ShowDialog()
+                objeto.Dispose()
                 ' Reloaded keeping the current print condition and variables, so changes made in
                 ' the dialog appear in the drawing.
                 Infor = New __Informe(_db, Infor.Informe, Infor.condicionImpresion, Infor.Variables, False)
@@ -364,6 +370,7 @@ Partial Public Class FMain
         Try
             Dim objeto As New FrmSeccion(Infor, 0)
             objeto.ShowDialog()
+            objeto.Dispose()
         Catch ex As Exception
             MostrarError(ex, "")
         End Try
@@ -443,6 +450,9 @@ Partial Public Class FMain
                     Dim NumObjeto As Integer
                     NumObjeto = Infor.ColSecciones("S" & _SeccionActual).ColObjetos(_IndiceUltimoObjeto).Objeto
                     If MsgBox("¿Desea borrar el objeto " & NumObjeto & "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                        If _recursos IsNot Nothing Then
+                            _recursos.Borrar(Infor.Informe, _SeccionActual, NumObjeto, 0)
+                        End If
                         Dim Tit As String = "DELETE FROM ZI_OBJETOS WHERE " & Infor.DimeCondicionInforme("") & " AND SECCION=" & _SeccionActual & " AND OBJETO=" & NumObjeto
                         If _db.EjecutarSql(Tit, False) <> 0 Then
                             DarMensaje("BORRADO")
