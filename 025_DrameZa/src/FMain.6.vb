@@ -103,8 +103,9 @@ Partial Public Class FMain
 			If F.ShowDialog = DialogResult.OK Then
 				Dim BBDD As String = F._BaseDeDatos
 				If IniciarBaseDatos(db, BBDD, Nothing) Then
-					TraspasarInforme(_db, db, Infor.Informe, "", Nothing)
-					Util.DarMensaje("OK")
+					If TraspasarInforme(_db, db, Infor.Informe, "", Nothing) Then
+						Util.DarMensaje("OK")
+					End If
 					db = Nothing
 				Else
 					MsgBox("NO SE HA PODIDO INICIAR LA BASE DE DATOS DESTINO " & vbNewLine & BBDD)
@@ -184,7 +185,7 @@ Partial Public Class FMain
 				e.Graphics.PageUnit = GraphicsUnit.Millimeter
 
 				' A pen width of 0 always draws one pixel wide, whatever the page unit.
-				Dim lapiz As New Drawing.Pen(Color.DarkGreen, 0)
+				Using lapiz As New Drawing.Pen(Color.DarkGreen, 0)
 				' Object coordinates and the scroll value are multiplied by 10 to give
 				' millimetres, so they are in centimetres. For example, X1 = 3.5 with HS1.Value =
 				' 1 gives 25 mm.
@@ -196,7 +197,10 @@ Partial Public Class FMain
 				' still shows through.
 				lapiz.Color = Color.FromArgb(20, 0, 0, 50)
 
-				e.Graphics.FillRectangle(lapiz.Brush, x1, 0, x2 - x1, PictX.Height)
+				Using pincel As Drawing.Brush = lapiz.Brush
+					e.Graphics.FillRectangle(pincel, x1, 0, x2 - x1, PictX.Height)
+				End Using
+				End Using
 			End If
 		Catch ex As Exception
 		End Try
@@ -209,7 +213,7 @@ Partial Public Class FMain
 			If _ob.DibujarObjeto Then
 				e.Graphics.PageUnit = GraphicsUnit.Millimeter
 
-				Dim lapiz As New Drawing.Pen(Color.DarkGreen, 0)
+				Using lapiz As New Drawing.Pen(Color.DarkGreen, 0)
 				' Same centimetre-to-millimetre scaling as the horizontal ruler, offset by the
 				' vertical scroll value.
 				Dim y1 As Single = CSng((_ob.Y1 - VS1.Value) * 10)
@@ -218,7 +222,10 @@ Partial Public Class FMain
 				e.Graphics.DrawLine(lapiz, 0, y2, PictY.Width, y2)
 				lapiz.Color = Color.FromArgb(20, 0, 0, 50)
 
-				e.Graphics.FillRectangle(lapiz.Brush, 0, y1, PictY.Width, y2 - y1)
+				Using pincel As Drawing.Brush = lapiz.Brush
+					e.Graphics.FillRectangle(pincel, 0, y1, PictY.Width, y2 - y1)
+				End Using
+				End Using
 			End If
 		Catch ex As Exception
 		End Try
@@ -407,10 +414,10 @@ Partial Public Class FMain
 			DibujarInforme(TSeccion.Text.A_Integer, DibujarTodo, False)
 		Else
 			' With no selection, the change applies only to the last clicked object, using its
-			' index as the OBJETO value.
+			' OBJETO id.
 			If _IndiceUltimoObjeto > 0 Then
 				Dim S As String = "UPDATE ZI_OBJETOS SET " & campo & "=" & valorSql & " WHERE " & Infor.DimeCondicionInforme("") &
-				 " AND SECCION=" & _SeccionActual & " AND OBJETO=" & _IndiceUltimoObjeto
+				 " AND SECCION=" & _SeccionActual & " AND OBJETO=" & Infor.ColSecciones("S" & _SeccionActual).ColObjetos(_IndiceUltimoObjeto).Objeto
 				If _db.EjecutarSql(S, False) Then
 					Infor.LeerDatosObjetos(False, _SeccionActual, Nothing)
 				End If
