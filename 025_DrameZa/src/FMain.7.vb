@@ -199,11 +199,12 @@ Partial Public Class FMain
     ''' </summary>
     Private Sub LColor_0_Click(sender As Object, e As EventArgs) Handles LColor_1.Click, LColor_0.Click
         Try
-            Dim dlg As System.Windows.Forms.ColorDialog = New System.Windows.Forms.ColorDialog()
-            If dlg.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim la As System.Windows.Forms.Label = sender
-                la.BackColor = dlg.Color
-            End If
+            Using dlg As System.Windows.Forms.ColorDialog = New System.Windows.Forms.ColorDialog()
+                If dlg.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    Dim la As System.Windows.Forms.Label = sender
+                    la.BackColor = dlg.Color
+                End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -220,7 +221,7 @@ Partial Public Class FMain
 
     Private Sub ComprobarEstructuraMenuItem_Click(sender As Object, e As EventArgs) Handles ComprobarEstructuraMenuItem.Click
         Try
-            Dim errores As New SW.FListaMensajes
+            Using errores As New SW.FListaMensajes
 
             errores.NuevaLinea("Inciando comprobacion")
             ' ComprobarEstructura writes its messages into errores.Lista. A True result means no
@@ -232,6 +233,7 @@ Partial Public Class FMain
             End If
 
             errores.ShowDialog()
+            End Using
 
         Catch ex As Exception
             MostrarError(ex, "")
