@@ -34,7 +34,7 @@ Partial Public Class FMain
                     ' F3 saves only while the save button is showing and enabled, so it cannot
                     ' save a panel with no pending edits.
                     If BPropiedadesGuardar.Visible AndAlso BPropiedadesGuardar.Enabled Then GuardarPropiedadesSeleccion()
-                Case Keys.Shift
+                Case Keys.ShiftKey
                     ShiftPresionado = True
             End Select
         Catch ex As Exception
