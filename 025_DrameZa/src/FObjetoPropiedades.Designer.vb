@@ -849,7 +849,7 @@ Partial Class FObjetoPropiedades
     '
     Me.BInfo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
     Me.BInfo.BackColor = System.Drawing.SystemColors.Control
-    Me.BInfo.DialogResult = System.Windows.Forms.DialogResult.OK
+    Me.BInfo.DialogResult = System.Windows.Forms.DialogResult.None
     Me.BInfo.ForeColor = System.Drawing.SystemColors.ControlText
     Me.BInfo.Image = My.Resources.Resources.INFO
     Me.BInfo.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
