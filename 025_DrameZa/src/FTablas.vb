@@ -148,6 +148,7 @@ Public Class FTablas
             ' The list is refreshed after the dialog closes, whatever the dialog did.
             Dim Fe As FEdicion = New FEdicion(_Informe.db, "Edición de registro:" + _Accion.ToString, _Accion.ToString, "*", _Tabla, CondicionSql, True, True, True, Nothing, "", "")
             Fe.ShowDialog()
+            Fe.Dispose()
             RellenaLV()
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
@@ -193,14 +194,18 @@ Public Class FTablas
                     ' The duplicate check is limited to the same INFORME, so one code may exist
                     ' both in a report and in the shared list.
                     Dim NombreInforme As String = _Informe.db.DimeValorCampo("SELECT NOMBRE FROM ZI_ESTILOS WHERE INFORME=" + Informe.SQL_EntreComillas("'") + " AND ESTILO=" + Estilo.SQL_EntreComillas("'"))
-                    If NombreInforme <> "" Then
+                    Dim EstiloExistente As String = _Informe.db.DimeValorCampo("SELECT ESTILO FROM ZI_ESTILOS WHERE INFORME=" + Informe.SQL_EntreComillas("'") + " AND ESTILO=" + Estilo.SQL_EntreComillas("'"))
+                    If EstiloExistente <> "" Then
                         MsgBox("El informe '" + NombreInforme + "' ya tiene el código " + Estilo)
                         Return
                     End If
                     Dim Fuente As String = ""
-                    ' The insert goes ahead whatever SeleccionaFuente returns, using the values it
+                    ' The insert goes ahead only when SeleccionaFuente succeeds, using the values it
                     ' left in Fuente, Bold, Cursiva and Tamano.
-                    SeleccionaFuente(Fuente, Bold, Cursiva, Tamano)
+                    If Not SeleccionaFuente(Fuente, Bold, Cursiva, Tamano) Then
+                        SW.Util.DarMensaje("Cancelado")
+                        Return
+                    End If
                     NombreEstilo = InputBox("Nombre del estilo")
 
                     ' Field names and values alternate, all joined by tabs. CInt(True) is -1, so
@@ -247,9 +252,9 @@ Public Class FTablas
                             Else
                                 Informe = _Informe.Informe
                             End If
-                            ' Concatenating a Boolean writes the text True or False here, not the
-                            ' -1/0 written by the insert. A nonzero result counts as updated.
-                            If _Informe.db.EjecutarSql("UPDATE ZI_ESTILOS SET FUENTE=" + Fuente.SQL_EntreComillas("'") + ",TAMANO='" & Tamano & "',NEGRITA=" & Bold & ",CURSIVA=" & Cursiva & " WHERE ESTILO=" & Estilo.SQL_EntreComillas("'") & " AND INFORME=" & Informe.SQL_EntreComillas("'"), False) Then
+                            ' NEGRITA and CURSIVA are written as -1/0, as the insert does. A nonzero
+                            ' result counts as updated.
+                            If _Informe.db.EjecutarSql("UPDATE ZI_ESTILOS SET FUENTE=" + Fuente.SQL_EntreComillas("'") + ",TAMANO=" & _Informe.db.SQL.A_Numero(Tamano) & ",NEGRITA=" & Format(CInt(Bold), "") & ",CURSIVA=" & Format(CInt(Cursiva), "") & " WHERE ESTILO=" & Estilo.SQL_EntreComillas("'") & " AND INFORME=" & Informe.SQL_EntreComillas("'"), False) Then
                                 SW.Util.DarMensaje("Actualizado")
                             Else
                                 SW.Util.DarMensaje("Error al actualizar")
