@@ -144,12 +144,14 @@ Public Class __Objeto
                 Case "G"
                     Dim f As New XF_Grafico(Informe, Seccion, Objeto)
                     res = f.ShowDialog()
+                    f.Dispose()
                     If res = Windows.Forms.DialogResult.OK Then
                         bActualizar = True
                     End If
                 Case "B"
                     Dim f As New XF_CodigoBarras(Informe, Seccion, Objeto)
                     res = f.ShowDialog()
+                    f.Dispose()
                     If res = Windows.Forms.DialogResult.OK Then
                         bActualizar = True
                     End If
@@ -157,6 +159,7 @@ Public Class __Objeto
                     Dim f As New FObjetoPropiedades(Informe, Seccion, Objeto)
 
                     res = f.ShowDialog()
+                    f.Dispose()
 
                     If res = Windows.Forms.DialogResult.OK Then
                         bActualizar = True
@@ -198,7 +201,7 @@ Public Class __Recursos
         Try
             Dim sSql As String
             sSql = "SELECT RECURSO FROM ZI_RECURSOS WHERE INFORME=" & _db.SQL.PonComillas(informe)
-            sSql += " AND SECCION=" & seccion.ToString & " AND OBJETO=" & objeto.ToString
+            sSql += " AND SECCION=" & seccion.ToString & " AND OBJETO=" & objeto.ToString & " ORDER BY RECURSO DESC"
             Dim sRecurso As String = _db.DimeValorCampo(sSql)
             Dim iNRecurso As Integer
             ' With no existing row, numbering starts at 1.
@@ -249,8 +252,7 @@ Public Class __Recursos
             sSql += " AND SECCION=" & seccion.ToString
             sSql += " AND OBJETO=" & objeto.ToString
             sSql += " AND TIPO=" & _db.SQL.PonComillas(tipo.ToString)
-            _db.EjecutarSql(sSql, False)
-            Return True
+            Return _db.EjecutarSql(sSql, False)
         Catch ex As Exception
             MostrarError(ex, "")
             Return False
