@@ -372,7 +372,7 @@ Public Class XF_CodigoBarras
         BarCodeControl1.ShowText = ChVerTexto.Checked
     End Sub
 
-    Private Sub ChAlineacionIzquierda_CheckedChanged(sender As Object, e As EventArgs) Handles ChAlineacionIzquierda.CheckedChanged
+    Private Sub ChAlineacionIzquierda_CheckedChanged(sender As Object, e As EventArgs) Handles ChAlineacionIzquierda.CheckedChanged, ChAlineacionCentro.CheckedChanged, ChAlineacionDerecha.CheckedChanged
         Try
             ' This reads all three alignment buttons rather than the sender. They share group
             ' index 2, so only one is checked.
