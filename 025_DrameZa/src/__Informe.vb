@@ -209,6 +209,7 @@ Public Class __Informe
             f.NuevaLinea("   Formato .Net:     Otros")
 
             f.ShowDialog()
+            f.Dispose()
             Return True
         Catch ex As Exception
             Util.MostrarError(ex, "")
