@@ -7,6 +7,7 @@ Imports NorsaNia.__Maestro
 
 Public Class __Propiedades : Inherits __Maestro
    Dim _Cnn As __SnmpDb
+   Dim _ToolTip As ToolTip
    Public Sub New(Cnn As __SnmpDb)
       MyBase.New(DbCnx:= Cnn.DbCnx, Name:="Propiedades",
           DD:=Crear_DD("T_Propiedades", "PROP", , "Panel,Control,Propiedad", "Nombre", "UsuarioCrea", _
@@ -155,7 +156,7 @@ Public Class __Propiedades : Inherits __Maestro
                         valor = valor.Replace("{Snmp}", "0")
                      End If
                      valor = valor.Replace("{SnmpOID}", oid)
-                     valor = valor.Replace("{SnmpValue}", rdo)
+                     valor = valor.Replace("{SnmpValue}", rdo.Replace("'", "''"))
                   Else
                      valido = True
                   End If
@@ -240,10 +241,11 @@ Public Class __Propiedades : Inherits __Maestro
                Dim control_asignado As Boolean = False
                ctrl = arrCtrl(0)
                If propiedad = "ToolTip" Then
-                  If control.Substring(0, 2).ToUpper = "DX" Then
+                  If control.ToUpper.StartsWith("DX") Then
                      '-> BasedX manejarlo en la propia clase
                   Else
-                     Dim toolTip1 As New ToolTip()
+                     If _ToolTip Is Nothing Then _ToolTip = New ToolTip()
+                     Dim toolTip1 As ToolTip = _ToolTip
                      toolTip1.SetToolTip(ctrl, valor)
                      control_asignado = True
                   End If
