@@ -190,6 +190,7 @@ Public Class __Snmp
       Dim address As SnmpSharpNet.IpAddress = New SnmpSharpNet.IpAddress(host)
       Dim agent As System.Net.IPAddress = CType(address, System.Net.IPAddress)
       Dim target As UdpTarget = New UdpTarget(agent, 161, 2000, 1)
+      Try
 
       ' Pdu class used for all requests
       Dim pdu As Pdu = New Pdu(PduType.Get)
@@ -205,7 +206,7 @@ Public Class __Snmp
       Dim result As SnmpPacket = target.Request(pdu, aparam)
 
       ' If result is null then agent didn't reply or we couldn't parse the reply.
-      Dim packet1 As SnmpV1Packet = result
+      Dim packet1 As SnmpPacket = result
       If CBool((packet1 Is Nothing)) Then
          IncrementarLog("No response received from SNMP agent.")
          target.Close()
@@ -239,6 +240,9 @@ Public Class __Snmp
       ' Close the SNMP communication with the agent.
       target.Close()
       Return True
+      Finally
+         target.Close()
+      End Try
    End Function
 
 End Class
