@@ -194,8 +194,9 @@ Public Class __SnmpDb
     ''' </summary>
     Public Function CambiarPassword(ByVal password As String) As Boolean
 
+        Dim cnn As System.Data.SQLite.SQLiteConnection = Nothing
         Try
-            Dim cnn As System.Data.SQLite.SQLiteConnection = _db.Conexion
+            cnn = _db.Conexion
 
             cnn.Open()
             ' "NULL" in any letter case becomes empty, the same as an empty input. ChangePassword
@@ -206,6 +207,7 @@ Public Class __SnmpDb
             cnn.Close()
             Return True
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             SW.Util.MostrarError(ex, "")
             Return False
         End Try
@@ -244,11 +246,17 @@ Public Class __SnmpDb
         'busco la clave, no la almacenamos en el ini por motivos de seguridad simplemente con leerlo no controlo ahora mismo quien 
         Dim _Pass As String
         _Pass = ""
+        ' The prompt takes no empty answer, so cancelling it is how a file without a password is
+        ' opened; a new file is not created without one.
         If (SW.Util.StrInputBox("Password:", _Pass, False, False, "", False, False, True, True) = True) Then
+        ElseIf nuevo Then
+            Return False
         End If
         'al realizar esto si el programa decide cambiar la contraseña, solo la modificariamos en una unica carpeta
         'así facilitariamos el realizar dicha actualización
-        _connectionString = _connectionString.Replace("{Password}", _Pass)
+        Dim sbPass As New System.Text.StringBuilder
+        System.Data.Common.DbConnectionStringBuilder.AppendKeyValuePair(sbPass, "Password", _Pass)
+        _connectionString = _connectionString.Replace("Password={Password}", sbPass.ToString)
 
 
         _db = New SW.__DB(SL.__DB.TiposConexion.SQLite, ConnectionString, "", dic, "", "", 45, "")
