@@ -50,6 +50,7 @@ Public Class ClFichaContenedor
 
         If _Ficha IsNot Nothing Then
             _Layout = New DevExpress.XtraLayout.LayoutControl
+            _Oculto = False
             _Contenedor.Controls.Add(_Layout)
             _Ficha.ActualizarControles(_Layout)
             ' Zero leaves refresh off. The value is in seconds, so 30 gives an Interval of 30000
@@ -69,6 +70,7 @@ Public Class ClFichaContenedor
                 ' now.
                 _UltimoMovimiento = Now
                 AddHandler _Layout.Click, AddressOf Layout_Click
+                AddHandler _Layout.MouseMove, AddressOf Layout_MouseMove
             End If
             If TypeOf _Contenedor Is Form Then
                 If CType(_Contenedor, Form).IsMdiContainer Then
@@ -76,7 +78,7 @@ Public Class ClFichaContenedor
                     ' Activating any MDI child hides the panel so it does not stay over child
                     ' windows.
                     AddHandler CType(_Contenedor, Form).MdiChildActivate, AddressOf Form_MdiChildActivate
-                    If CType(_Contenedor, Form).MdiChildren.GetUpperBound(0) > 0 Then
+                    If CType(_Contenedor, Form).MdiChildren.GetUpperBound(0) >= 0 Then
                         Ocultar()
                     End If
                 End If
