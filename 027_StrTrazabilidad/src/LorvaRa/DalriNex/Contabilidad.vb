@@ -236,8 +236,10 @@ Partial Public Class Doc
                             Dim BaseTotal As Double
                             BaseTotal = _Sesion.Db.A_Double(DrR(2))
 
+                            ' Accounts whose lines add up to zero are left out, so the last group read has
+                            ' a base to take the remainder.
                             Sql = "SELECT SUM(BASE_EUR),CUENTA_CONT FROM " & TablaLin & " " _
-                                & "WHERE COD_FACTURA='" & Replace(CodFra, "'", "''") & "' AND CodIva='" & Replace(CodIva, "'", "''") & "' GROUP BY CUENTA_CONT"
+                                & "WHERE COD_FACTURA='" & Replace(CodFra, "'", "''") & "' AND CodIva='" & Replace(CodIva, "'", "''") & "' GROUP BY CUENTA_CONT HAVING SUM(BASE_EUR)<>0"
 
                             Dim DtL As DataTable = _Sesion.Db.DataTable(Sql, Nothing, "Table", False)
                             If Not DtL Is Nothing Then
@@ -248,13 +250,13 @@ Partial Public Class Doc
                                     BaseLinea = Format(_Sesion.Db.A_Double(DrL(0)), Gl_FormatoEur).A_Double
                                     If Not BaseLinea = 0 Then
                                         BaseTotal = BaseTotal - BaseLinea
-                                        ' Each rounded group is taken off the summary base. Once
-                                        ' what is left is non-zero and within ±1, it is folded
-                                        ' into the current group so the entry balances. Example:
+                                        ' Each rounded group is taken off the summary base. If
+                                        ' what is left after the last group is non-zero and within
+                                        ' ±1, it is folded into that group so the entry balances. Example:
                                         ' base 100.00 with groups 33.33, 33.33 and 33.33 leaves
                                         ' 0.01 after the third group, so that line is written as
                                         ' 33.34.
-                                        If BaseTotal <> 0 And Math.Abs(BaseTotal) <= 1 Then
+                                        If BaseTotal <> 0 And Math.Abs(BaseTotal) <= 1 And DtL.Rows.IndexOf(DrL) = DtL.Rows.Count - 1 Then
                                             BaseLinea = BaseLinea + BaseTotal
                                             BaseTotal = 0
                                         End If
@@ -390,6 +392,7 @@ Partial Public Class Doc
                     Return True
                 Catch ex As Exception
                     SW.Util.MostrarError(ex, "")
+                    Throw
                 End Try
             End Function
 
