@@ -51,6 +51,7 @@ Partial Public Class Doc
                     Dim Formulario As New FAlbVHojaControlTte
                     Formulario.z_Id = Id
                     Formulario.ShowDialog()
+                    Formulario.Dispose()
                     Return True
                 Catch ex As Exception
                     Util.MostrarError(ex)
@@ -60,6 +61,7 @@ Partial Public Class Doc
                 Try
                     Dim Formulario As New FAlbVHojaControlTteLista
                     Formulario.ShowDialog()
+                    Formulario.Dispose()
                     Return True
                 Catch ex As Exception
                     Util.MostrarError(ex)
@@ -120,6 +122,7 @@ Partial Public Class Doc
                         .IncrementarCampos(SL.__DB.TiposConexion.SqlServer, "ObsInternas", "TEXT", 0, 0, 0, False, "", True, False)
                         .IncrementarCampos(SL.__DB.TiposConexion.SqlServer, "ObsTransporte", "TEXT", 0, 0, 0, False, "", True, False)
                     End With
+                    Return True
                 Catch ex As Exception
                     Util.MostrarError(ex)
                 End Try
