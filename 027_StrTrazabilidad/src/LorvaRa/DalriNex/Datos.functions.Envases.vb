@@ -21,9 +21,13 @@ Partial Public Class Datos
                                              "SERIE: " & Serie)
 
                     If NumAlbaran = "" Then Exit Do
-                    ' Only numeric entries reach the query, where the number is added without
+                    ' Only entries of plain digits reach the query, where the number is added without
                     ' quotes. Anything else just asks again.
                     If Not IsNumeric(NumAlbaran) Then Continue Do
+                    Dim NumValor As Long
+                    If Not Long.TryParse(NumAlbaran.Trim(), System.Globalization.NumberStyles.None,
+                                         System.Globalization.CultureInfo.InvariantCulture, NumValor) Then Continue Do
+                    NumAlbaran = NumValor.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
                     Dim Condicion As String = "EMPRESA=" & SQL_EntreComillas(_ST.Core.Sistema.Empresa.Codigo)
                     Condicion = Condicion & " AND SIGES_CDDELEGA=" & SQL_EntreComillas(_ST.Core.Sistema.Empresa.Delegacion)
