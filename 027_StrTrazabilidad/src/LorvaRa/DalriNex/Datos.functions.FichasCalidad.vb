@@ -66,6 +66,7 @@ Partial Public Class Datos
                         Combo.DropDownStyle = ComboBoxStyle.DropDown
                     End If
                 End If
+                Return True
 
             Catch ex As Exception
                 SW.Util.MostrarError(ex)
