@@ -468,7 +468,7 @@ Partial Public Class Datos
                     Catch ex As Exception
                     End Try
                 Finally
-                    _Control.Close()
+                    If Not _Control Is Nothing Then _Control.Close()
                     _Control = Nothing
                 End Try
                 Return True
