@@ -98,6 +98,7 @@ Namespace StrTrazabilidad.StrT
                         _Sesion.Db.LV_Rellenar(LV, Sql)
                         If Puntero Then
                             LLV.ShowDialog()
+                            LLV.Dispose()
                         End If
                         Return True
                     Catch ex As Exception
@@ -174,7 +175,7 @@ Namespace StrTrazabilidad.StrT
                             End If
                             ' Runs before Numero(Tipo) is overwritten on the next line, so it uses
                             ' the original piece count.
-                            Numero(6) -= Numero(Tipo) + MediasCanalesPtes
+                            Numero(6) -= Numero(Tipo) - MediasCanalesPtes
                             Numero(Tipo) = MediasCanalesPtes
                         End If
 
