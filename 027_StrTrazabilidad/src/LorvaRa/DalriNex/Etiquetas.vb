@@ -196,7 +196,6 @@ Namespace StrTrazabilidad.StrT
                 Dim PaisCrianza As String
                 Dim ECL As String
                 Dim Lote2 As String
-                Dim Copias As Integer
 
                 '--- IDENTIFICACIÓN DE LA CANAL ---
                 Dim Sql As String = "SELECT COD_ARTICULO,COD_TRAZAB,FECHA,FECHA_MATANZA,ORDEN,CROTAL,CLASIFICACION,CROTAL_PROPIO,SEXO,PAIS_ORIGEN,PAIS_CRIANZA,NRS_MATADERO,LOTE2"
@@ -265,7 +264,7 @@ Namespace StrTrazabilidad.StrT
                             Call _ST.Core.Utilidades.Etiquetado.ImprimeEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Despiece, LayoutAux, 1, Nothing, 0)
 
                         Next
-                        SW.Util.DarMensaje("ETIQUETA OK " & Copias & "-" & CodArticulo)
+                        SW.Util.DarMensaje("ETIQUETA OK " & Ejemplares & "-" & CodArticulo)
                         Cursor.Current = Cursors.Default
 
                         ' Uds counts pieces, not labels: 4 pieces at 2 copies each still report "4
