@@ -58,9 +58,11 @@ Partial Public Class Doc
                             Dim Centro As String = itm.SubItems(3).Text
 
                             If TarifaRef = "" Then
-                                Tarifa = itm.SubItems(18).Text
-                                If Tarifa = "" Then
+                                If itm.SubItems(18).Text <> "" Then
+                                    Tarifa = itm.SubItems(18).Text
+                                Else
                                     If Cliente <> OldCliente Or Tipo <> OldNumero Or Centro <> OldCentro Then
+                                        Tarifa = ""
                                         Dim D() As Object = _ST.Core.Empresa.Centros.DimeDatosTerceroC(Tipo, Cliente, Centro, "", "", "TARIFA")
                                         If D IsNot Nothing Then Tarifa = D(0).ToString
                                     End If
