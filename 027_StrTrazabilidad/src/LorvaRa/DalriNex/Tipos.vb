@@ -403,7 +403,7 @@ Partial Public Class Doc
 
                         If MsgBox("¿Está seguro de que desea borrar la clasificación de grasa '" & Tipo & "." & Codigo & "'?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Function
 
-                        Dim SQL As String = "DELETE FROM MV_TiposClasifGrasa WHERE TIPO=" & Sesion.Db.SQL.PonComillas(Tipo) & " AND Codigo=" & Sesion.Db.SQL.PonComillas(Codigo)
+                        Dim SQL As String = "DELETE FROM MV_ClasifGrasa WHERE TIPO=" & Sesion.Db.SQL.PonComillas(Tipo) & " AND Codigo=" & Sesion.Db.SQL.PonComillas(Codigo)
                         If Sesion.Db.EjecutarSql(SQL, False) Then
                             Return True
                         Else
