@@ -311,16 +311,16 @@ Partial Friend Class FAlbCLista
                 Case Else
             End Select
 
-            If CoConformado.SelectedIndex = 0 Then
+            If CoConformado.Visible AndAlso CoConformado.SelectedIndex = 0 Then
                 S &= "Compras sin conformar" & vbCrLf
-            ElseIf CoConformado.SelectedIndex = 1 Then
+            ElseIf CoConformado.Visible AndAlso CoConformado.SelectedIndex = 1 Then
                 S &= "Compras conformadas" & vbCrLf
             Else
             End If
 
-            If CoFacturacion.SelectedIndex = 0 Then
+            If FrLiq.Visible AndAlso CoFacturacion.SelectedIndex = 0 Then
                 S &= "Compras sin facturar" & vbCrLf
-            ElseIf CoFacturacion.SelectedIndex = 1 Then
+            ElseIf FrLiq.Visible AndAlso CoFacturacion.SelectedIndex = 1 Then
                 S &= "Compras facturadas" & vbCrLf
             Else
             End If
@@ -438,6 +438,7 @@ Partial Friend Class FAlbCLista
             End Select
 
         Catch ex As Exception
+            MostrarError(ex, "")
         End Try
     End Sub
 
