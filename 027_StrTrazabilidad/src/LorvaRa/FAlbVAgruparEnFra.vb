@@ -46,10 +46,11 @@ Partial Friend Class FAlbVAgruparEnFra
             Select Case e.KeyCode
                 Case Keys.F5
                     ' The form gets F5 from focused child controls only when KeyPreview is set;
-                    ' any error during the refresh is ignored here.
+                    ' any error during the refresh is shown to the user.
                     RehacerLista()
             End Select
         Catch ex As Exception
+            MostrarError(ex, "")
         End Try
     End Sub
 
