@@ -54,7 +54,7 @@ Partial Public Class FAlbVLista
                     ' Each selected note is tagged with UsuarioAgrup. The summing query and the
                     ' ELEM_RECEPCION updates find the source notes through this tag, and on any
                     ' early exit the tag stays until the next run clears it.
-                    If _Sesion.Db.EjecutarSql("UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVCab & " SET ANULADO_POR=" & _Sesion.Db.SQL.PonComillas(UsuarioAgrup) & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(Pd), False) <> 0 Then
+                    If _Sesion.Db.EjecutarSql("UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVCab & " SET ANULADO_POR=" & _Sesion.Db.SQL.PonComillas(UsuarioAgrup) & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(Pd) & " AND FECHA_ANULACION IS NULL", False) <> 0 Then
                         nReg += 1
                         Sql = "SELECT COD_TERCERO,FECHA_CIERRE,FECHA_ANULACION,COD_CENTRO,FECHA_PEDIDO,FECHA_ENTREGA,RegIva,TIPO_TERCERO,DIVISA,DESCUENTO,CH_CONFORMADO,COD_FACTURA,REF_PED_CLIENTE,FE_CONFORMACION"
                         Sql = Sql & ",COALESCE(TIPO_ACCION,'V')"
@@ -231,30 +231,37 @@ Partial Public Class FAlbVLista
                                             CodTerServAgrup, RegimenIva, UdBulto, KgBulto, Precio, Unidades, Kgs, Unidades, Kgs,
                                             "AGRUP", "", "", False, iRet, "", "") Then
 
-                                ' This repoints reception elements of source lines with the same
-                                ' article and price to the new line iRet. It must run while the
-                                ' originals still carry the tag. The 0.000001 tolerance avoids
-                                ' exact comparison of floating-point prices.
-                                Sql = "UPDATE ELEM_RECEPCION SET"
-                                Sql = Sql & " COD_PEDIDO_VENTA=" & _Sesion.Db.SQL.PonComillas(CodPedAgrup)
-                                Sql = Sql & ",LIN_PEDIDO=" & iRet.ToString
-                                Sql = Sql & " FROM ELEM_RECEPCION E"
-                                Sql = Sql & " JOIN " & _ST.Core.Empresa.Docs.TablaAlbVCab & " C ON C.COD_PEDIDO=E.COD_PEDIDO_VENTA"
-                                Sql = Sql & " JOIN " & _ST.Core.Empresa.Docs.TablaAlbVLin & " L ON C.COD_PEDIDO=L.COD_PEDIDO AND E.LIN_PEDIDO=L.SIGES_NMLINEA"
-                                Sql = Sql & " WHERE C.ANULADO_POR=" & _Sesion.Db.SQL.PonComillas(UsuarioAgrup)
-                                Sql = Sql & " AND L.COD_ARTICULO=" & _Sesion.Db.SQL.PonComillas(CodArticulo)
-                                Sql = Sql & " AND ABS(L.PRECIO-" & _Sesion.Db.SQL.A_Numero(Precio) & ")<0.000001"
-                                _Sesion.Db.EjecutarSql(Sql, False)
-
                                 nReg += 1
                             Else
-                                ' On failure only the new header is deleted. The source notes have
-                                ' not been cancelled yet and keep their tag.
+                                ' On failure the new lines and header are deleted. The source notes have
+                                ' not been cancelled yet and keep their tag, and no reception element
+                                ' has been repointed yet.
+                                _Sesion.Db.EjecutarSql("DELETE FROM " & _ST.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodPedAgrup), False)
                                 _Sesion.Db.EjecutarSql("DELETE FROM " & _ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodPedAgrup), False)
                                 MsgBox("Error al grabar línea")
                                 Exit Sub
                             End If
                         End With
+                    Next
+                    iRet = 0
+                    For Each Fila As DataRow In Dt.Rows
+                        iRet += 1
+                        Dim CodArticulo As String = Fila(0).ToString
+                        Dim Precio As Double = _Sesion.Db.A_Double(Fila(3))
+                        ' This repoints reception elements of source lines with the same
+                        ' article and price to the new line iRet. It must run while the
+                        ' originals still carry the tag. The 0.000001 tolerance avoids
+                        ' exact comparison of floating-point prices.
+                        Sql = "UPDATE ELEM_RECEPCION SET"
+                        Sql = Sql & " COD_PEDIDO_VENTA=" & _Sesion.Db.SQL.PonComillas(CodPedAgrup)
+                        Sql = Sql & ",LIN_PEDIDO=" & iRet.ToString
+                        Sql = Sql & " FROM ELEM_RECEPCION E"
+                        Sql = Sql & " JOIN " & _ST.Core.Empresa.Docs.TablaAlbVCab & " C ON C.COD_PEDIDO=E.COD_PEDIDO_VENTA"
+                        Sql = Sql & " JOIN " & _ST.Core.Empresa.Docs.TablaAlbVLin & " L ON C.COD_PEDIDO=L.COD_PEDIDO AND E.LIN_PEDIDO=L.SIGES_NMLINEA"
+                        Sql = Sql & " WHERE C.ANULADO_POR=" & _Sesion.Db.SQL.PonComillas(UsuarioAgrup)
+                        Sql = Sql & " AND L.COD_ARTICULO=" & _Sesion.Db.SQL.PonComillas(CodArticulo)
+                        Sql = Sql & " AND ABS(L.PRECIO-" & _Sesion.Db.SQL.A_Numero(Precio) & ")<0.000001"
+                        _Sesion.Db.EjecutarSql(Sql, False)
                     Next
                 End If
                 If Not _ST.Core.Empresa.Docs.AlbV.Cerrar(CodPedAgrup, Fa, False, CodEjeAlbAgrup, CodLinAlbAgrup, False, False) Then
@@ -288,6 +295,9 @@ Partial Public Class FAlbVLista
             Sql = "UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVLin & " SET SIGES_NMLINEA=SIGES_NMLINEA+10000"
             Sql = Sql & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodPedidoAgrupado)
             _Sesion.Db.EjecutarSql(Sql, False)
+            Sql = "UPDATE ELEM_RECEPCION SET LIN_PEDIDO=LIN_PEDIDO+10000"
+            Sql = Sql & " WHERE COD_PEDIDO_VENTA=" & _Sesion.Db.SQL.PonComillas(CodPedidoAgrupado) & " AND LIN_PEDIDO<>0"
+            _Sesion.Db.EjecutarSql(Sql, False)
             Sql = "SELECT COALESCE(A.ORDEN_AGRUPACION,L.SIGES_NMLINEA),L.SIGES_NMLINEA"
             Sql = Sql & " FROM " & _ST.Core.Empresa.Docs.TablaAlbVLin & " L LEFT JOIN TB_DESCRIP_ARTICULOS A"
             Sql = Sql & " ON A.COD_ARTICULO=L.COD_ARTICULO AND A.COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(CodTerAgrup)
@@ -311,6 +321,8 @@ Partial Public Class FAlbVLista
                         Dim Where = "COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodPedidoAgrupado)
                         Where = Where & " AND (SIGES_NMLINEA=" & Ln & " OR SIGES_NMLINEA=" & (Ln + 1000) & ")"
                         Sql = "UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVLin & " SET SIGES_NMLINEA=" & nRegL & " WHERE " & Where
+                        _Sesion.Db.EjecutarSql(Sql, False)
+                        Sql = "UPDATE ELEM_RECEPCION SET LIN_PEDIDO=" & nRegL & " WHERE COD_PEDIDO_VENTA=" & _Sesion.Db.SQL.PonComillas(CodPedidoAgrupado) & " AND LIN_PEDIDO=" & Ln
                         _Sesion.Db.EjecutarSql(Sql, False)
                     End If
                 Next
