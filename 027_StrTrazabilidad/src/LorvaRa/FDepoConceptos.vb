@@ -139,6 +139,7 @@ Public Class FDepoConceptos
                 Else
                     ' Every tariff row found becomes a new concept of this document, keyed by the
                     ' tariff's CODIGO.
+                    Dim Errores As String = ""
                     For Each dr As DataRow In dt.Rows
                         ' Copiar la tarifa a la tabla de conceptos del depósito
 
@@ -159,9 +160,10 @@ Public Class FDepoConceptos
                         ' time, not with data from the tariff.
                         SQL = _Sesion.Db.SQL.ColocarCampoINSERT(SQL, "USUARIO", _ST.Usuario)
                         SQL = _Sesion.Db.SQL.ColocarCampoINSERT(SQL, "FECHA_CREA", _Sesion.Db.SQL.A_Fecha(Now), False)
-                        _Sesion.Db.EjecutarSql(SQL)
+                        If _Sesion.Db.EjecutarSql(SQL) = 0 Then Errores &= dr("CODIGO").ToString & " "
                     Next
                     RellenaLV()
+                    If Errores <> "" Then MsgBox("Error insertando conceptos: " & Errores)
                 End If
             Else
                 MsgBox("No encontrado el cliente en " & z_Documento)
