@@ -434,7 +434,7 @@ Partial Public Class FMain
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' The new process receives the user, workstation and INICIAR:MATANZA:PORCINO as
             ' space-separated arguments. Values must contain no spaces, since they are not quoted.
-            Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe " & "USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO", AppWinStyle.MinimizedFocus)
+            Shell(Chr(34) & My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe" & Chr(34) & " " & "USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO", AppWinStyle.MinimizedFocus)
         Else
             ClMatanzaPorcino.MostrarLista(Me)
         End If
