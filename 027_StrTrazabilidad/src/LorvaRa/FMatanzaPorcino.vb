@@ -116,6 +116,15 @@ Partial Public Class FMatanzaPorcino
                         End While
                     End If
 
+                    ' The VAT percentage is asked before the flag is stored, so a cancelled or
+                    ' non-numeric answer leaves the flag untouched and no note half made.
+                    Dim _IvaTexto As String = InputBox("% IVA en las maquilas:", , "16")
+                    If Not IsNumeric(_IvaTexto) Then
+                        SW.Util.DarMensaje("Cancelado")
+                        Exit Sub
+                    End If
+                    _Porc_IVA_Final = CDbl(_IvaTexto)
+
                     _NumReg = _Sesion.Db.EjecutarSql("UPDATE " & _TablaMat & " SET CH_ES_MAQUILA=1 WHERE " & _CadSql, False)
                     SW.Util.DarMensaje(_NumReg & " REGISTROS")
 
@@ -143,10 +152,7 @@ Partial Public Class FMatanzaPorcino
 
                     _CosteMaquila = _CosteMaquila + Extensiones.A_Double(Format(_PesoTotalCanales * _PrecioPorKg, Gl_FormatoEur))
 
-                    ' The answer is converted implicitly to Double. Cancelling or typing
-                    ' non-numeric text raises a conversion error that ends in the handler below,
-                    ' and the updates above are already stored by then.
-                    _Porc_IVA_Final = InputBox("% IVA en las maquilas:", , "16")
+                    ' The VAT percentage was read before the service-slaughter flag was stored.
 
 
                     'Creo un albaran de maquila.
@@ -511,6 +517,7 @@ Partial Public Class FMatanzaPorcino
             End If
 
         Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
