@@ -307,6 +307,7 @@ Public Class FPocketPc
                     SSQL += " WHERE " & SFiltro
                 End If
                 Call EnviarDatosServidor(WS, SSQL, "PocketTArticulos", "EMPRESA,CODIGO,NOMBRE,FAMILIA,TIPO_PRECIO", True)
+                WS.Dispose()
             End If
         Catch ex As Exception
             SW.Util.MostrarError(ex)
@@ -441,10 +442,10 @@ Public Class FPocketPc
                 End If
                 SSQL = "UPDATE " & _ST.Core.Empresa.TablaTerceros & " SET IMP_ASEGURADO=0,TOTAL_RIESGO=0 WHERE IMP_ASEGURADO<>0 OR TOTAL_RIESGO<>0"
                 _Sesion.Db.EjecutarSql(SSQL)
-                SSQL = "UPDATE " & _ST.Core.Empresa.TablaTerceros & " SET IMP_ASEGURADO=C.IMP_ASEGURADO,TOTAL_RIESGO=0" _
+                SSQL = "UPDATE " & _ST.Core.Empresa.TablaTerceros & " SET IMP_ASEGURADO=C.IMP_ASEGURADO,TOTAL_RIESGO=C.TOTAL_RIESGO" _
                     & " FROM " & _ST.Core.Empresa.TablaTerceros & " T,TB_CREDITOS C" _
                     & " WHERE C.COD_TERCERO=T.COD_TERCERO AND C.EMPRESA='" & _ST.Core.Sistema.Empresa.Codigo.Replace("'", "''") & "'" _
-                    & " AND (T.IMP_ASEGURADO<>0 OR T.TOTAL_RIESGO=C.TOTAL_RIESGO)"
+                    & " AND (C.IMP_ASEGURADO<>0 OR C.TOTAL_RIESGO<>0)"
                 _Sesion.Db.EjecutarSql(SSQL)
                 SSQL = "SELECT '" & TEmpresa.Text.Replace("'", "''") & "' AS EMPRESA,COD_TERCERO AS CODIGO,NOMBRE,COD_TIPO_DEFECTO AS TIPO_CLIENTE,'*' AS CENTRO," & CampoComercial _
                     & " AS AGENTE,DIRECCION,POBLACION,PROVINCIA,CDPOSTAL,TELEFONO1 AS TELEFONO,FAX,CONTACTO,NIF AS CIF,TARIFA,RUTA,EMAIL,ORDEN_RUTA AS ORDEN,TOTAL_RIESGO AS RIESGO,IMP_ASEGURADO"
@@ -738,6 +739,8 @@ Public Class FPocketPc
                 FLog.NuevaLinea("No se ha podido conectar con el servicio WEB")
             End If
             If ocultarLog = False Then FLog.ShowDialog()
+            FLog.Dispose()
+            WS.Dispose()
             Return BorradasCabeceras
         Catch ex As Exception
             SW.Util.MostrarError(ex)
