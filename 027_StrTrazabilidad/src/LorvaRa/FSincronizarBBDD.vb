@@ -35,7 +35,7 @@ Public Class FSincronizarBBDD
 
             Dim Error_ As String = ""
             Dim Servidor$ = Me.TServidor.Text, BaseDatos$ = Me.TBaseDatos.Text, Usuario$ = Me.TUsuario.Text, Password$ = Me.TPassword.Text
-            If Servidor = "" Or BaseDatos = "" Then MsgBox("Servidor, base de datos incorrecto")
+            If Servidor = "" Or BaseDatos = "" Then MsgBox("Servidor, base de datos incorrecto") : Return
             Me.ListInfo.Items.Clear()
             Me.LVSql.Items.Clear()
             Me.ListInfo.Items.Add(Format(Now, "G") & " Iniciando conexión con STR")
@@ -109,15 +109,15 @@ Public Class FSincronizarBBDD
                 LabelInfo.Text = "Importando parámetros de configuración"
                 Me.Refresh()
 
-                ' The same query runs against both databases, so PARAMETRO is column 0 in both
+                ' The same columns are read from both databases, so PARAMETRO is column 0 in both
                 ' tables.
-                Dim SqlParam$ = "SELECT DISTINCT PARAMETRO,TIPO,VALOR,DESCRIPCION FROM " & _Sesion.Db.SQL.ColocarPrefijoTabla("TB_CONFIG") & " ORDER BY PARAMETRO"
+                Dim SqlParam$ = "SELECT DISTINCT PARAMETRO,TIPO,VALOR,DESCRIPCION FROM " & DbSqlStr.SQL.ColocarPrefijoTabla("TB_CONFIG") & " ORDER BY PARAMETRO"
                 Dim DtParam As DataTable = DbSqlStr.DataTable(SqlParam)
 
                 ListInfo.Items.Add(Format(Now, "G") & " Leyendo parámetros existentes")
                 LabelInfo.Text = "Leyendo parámetros de configuración"
                 Me.Refresh()
-                Dim DtParamSql As DataTable = _Sesion.Db.DataTable(SqlParam)
+                Dim DtParamSql As DataTable = _Sesion.Db.DataTable("SELECT DISTINCT PARAMETRO,TIPO,VALOR,DESCRIPCION FROM " & _Sesion.Db.SQL.ColocarPrefijoTabla("TB_CONFIG") & " ORDER BY PARAMETRO")
 
                 Dim Cont As Integer
                 While Cont < DtParam.Rows.Count
