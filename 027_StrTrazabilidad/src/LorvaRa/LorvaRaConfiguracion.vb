@@ -1516,6 +1516,7 @@ Public Class StrTrazabilidadConfiguracion
 
                         ' comprobar y actualizar infraestructura
                         '======================
+                        If Dicc IsNot Nothing Then
                         Dim Sql As String
                         Sql = "DROP VIEW ElemProc"
 
@@ -1564,6 +1565,7 @@ Public Class StrTrazabilidadConfiguracion
                         Catch ex As Exception
                             MostrarError(ex)
                         End Try
+                        End If
 
 
                         FF.ListaLogResumen.Items.Add("· OK - " & Empresa)
