@@ -663,6 +663,7 @@ Module ModInicio
                             If InStr(Opc1, "DEPO:ELEMENTOS:") > 0 Then
                                 Dim Opc2 = Opc1
                                 Dim Param1 As String = SL.Datos.VCad(Opc2, ":")
+                                SL.Datos.VCad(Opc2, ":")
                                 StrTrazabilidad.StrT.Doc.Depo.PantallaElementos(Nothing, "", Opc2, "", "")
                                 End
                             End If
