@@ -186,6 +186,19 @@ Partial Public Class Doc
 					If TablaLin Is Nothing Then
 						MsgBox("NO ENCONTRADO RESUMEN DE ALBARAN " & CodAlb)
 					Else
+						' Every line is checked before any invoice line is created.
+						For Each FilaLin In TablaLin.Rows
+							If EImputCCosteObli AndAlso FilaLin("CENTRO_COSTE").ToString = "" AndAlso FilaLin("CentroCosteLin").ToString = "" Then
+								MsgBox("EL ALBARAN NO TIENE CENTRO DE COSTE")
+								Return False
+							End If
+							If FilaLin(9).ToString = "" Or FilaLin(7).ToString = "" Then
+								MsgBox("Régimen/códigos de iva incorrectos:" & vbCrLf &
+											 "Reg.iva:" & FilaLin(9).ToString & vbCrLf &
+											 "CodIva:" & FilaLin(7).ToString)
+								Return False
+							End If
+						Next
 						For Each FilaLin In TablaLin.Rows
 							Serie = FilaLin(0).ToString
 							NumFra = _Sesion.Db.A_Integer(FilaLin(1))
@@ -287,7 +300,7 @@ Partial Public Class Doc
 				' was created. The invoice totals are recalculated even if that update fails.
 				If Encontrado = True Then
 					If _Sesion.Db.EjecutarSql("UPDATE " & Tabla("C", False) & " SET COD_FRA =" & _Sesion.Db.SQL.PonComillas(CodFra) & ",ESTADO='F' WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodAlb), False) Then _
-							Util.DarMensaje("Grabado " & Serie & "-" & LinFra)
+							Util.DarMensaje("Grabado " & Serie & "-" & NumFra)
 					Fra.Calcular(True, CodFra, True)
 					Return True
 				End If
@@ -306,8 +319,9 @@ Partial Public Class Doc
 		''' </summary>
 		Public Shared Function MostrarFichaCalidad(ByVal CodPedido As String, ByVal EsBackup As Boolean) As Boolean
 			Try
-				Dim frm As FAlbCCalidad = New FAlbCCalidad(CodPedido, EsBackup)
-				frm.ShowDialog()
+				Using frm As FAlbCCalidad = New FAlbCCalidad(CodPedido, EsBackup)
+					frm.ShowDialog()
+				End Using
 			Catch ex As Exception
 				Util.MostrarError(ex, "")
 			End Try
