@@ -194,6 +194,7 @@ Partial Public Class Doc
                             ' ".", while the strings still use the local separator.
                             Dim BaseImponibleReal As Double = CantidadUds.A_Double
                             Dim BaseImponibleRealKg As Double = CantidadPeso.A_Double
+                            Dim bDesglosado As Boolean = False
                             ' The file always uses "." as the decimal separator, whatever the
                             ' local setting.
                             If SeparadorDecimal <> "." Then
@@ -248,14 +249,15 @@ Partial Public Class Doc
                                         DelegacionEan4 = ""
                                         DelegacionEan5 = ""
                                         DelegacionEan6 = ""
-                                        bEncontrado = Datos.Terceros.DimeDatosEan(CodigoTercero, CodCentroDesglose, TipoTerceroDesglose, EanTercero, MunicipioTerceroEspecial, MunicipioTercero, DireccionMercancia, DireccionDesglose, DireccionTerceroEspecial, EanProveedor, EanEntrega, DireccionTercero, NombreMercancia, NombreDesglose, NombreTerceroEspecial, NombreTercero, DelegacionEan, DelegacionEan2, DelegacionEan3, DelegacionEan4, DelegacionEan5, DelegacionEan6)
+                                        Dim EanEntregaDesglose As String = ""
+                                        bEncontrado = Datos.Terceros.DimeDatosEan(CodigoTercero, CodCentroDesglose, TipoTerceroDesglose, EanTercero, MunicipioTerceroEspecial, MunicipioTercero, DireccionMercancia, DireccionDesglose, DireccionTerceroEspecial, EanProveedor, EanEntregaDesglose, DireccionTercero, NombreMercancia, NombreDesglose, NombreTerceroEspecial, NombreTercero, DelegacionEan, DelegacionEan2, DelegacionEan3, DelegacionEan4, DelegacionEan5, DelegacionEan6)
                                         If bEncontrado Then
 
 
                                             EanTercero = EanTercero.AjustaLongitud(13, False)
                                             EanProveedor = EanProveedor.AjustaLongitud(13, False)
-                                            EanEntrega = EanEntrega.AjustaLongitud(13, False)
-                                            EanMercancia = EanEntrega
+                                            EanEntregaDesglose = EanEntregaDesglose.AjustaLongitud(13, False)
+                                            Dim EanMercanciaDesglose As String = EanEntregaDesglose
                                             Dim CantidadUdsDesglose As Double = ModGlobal._Sesion.Db.A_Double(RDesglose(2))
                                             Dim CantidadPesoDesglose As Double = ModGlobal._Sesion.Db.A_Double(RDesglose(3))
                                             ' When TipoPrecio is 0, units fall back to the summed
@@ -275,11 +277,10 @@ Partial Public Class Doc
                                                 CantidadPiezas = CantidadPiezas.Replace(SeparadorDecimal, ".")
                                                 CantidadKg = CantidadKg.Replace(SeparadorDecimal, ".")
                                                 LineaPlana = "4"
-                                                ' The code typed here stays in EanMercancia. Later
-                                                ' breakdown rows and the remainder record reuse it
-                                                ' unless the next lookup replaces it.
-                                                If EanMercancia = "" Then EanMercancia = InputBox("Ean entrega:" & CodigoTercero & "-" & CodCentroDesglose)
-                                                LineaPlana = LineaPlana + STR_PonEspacios(EanMercancia, 25, False)
+                                                ' The code typed here is used only for this
+                                                ' breakdown record.
+                                                If EanMercanciaDesglose = "" Then EanMercanciaDesglose = InputBox("Ean entrega:" & CodigoTercero & "-" & CodCentroDesglose)
+                                                LineaPlana = LineaPlana + STR_PonEspacios(EanMercanciaDesglose, 25, False)
                                                 LineaPlana = LineaPlana + Space(51)
 
                                                 LineaPlana = LineaPlana + STR_PonEspacios(CantidadKg, 15, False)
@@ -290,8 +291,9 @@ Partial Public Class Doc
                                                 ' subtracted from the article total. The record
                                                 ' after the loop then carries only what the
                                                 ' breakdown did not cover.
-                                                BaseImponibleRealKg -= CantidadPesoDesglose
-                                                BaseImponibleReal -= CantidadUdsDesglose
+                                                BaseImponibleRealKg -= If(TipoPrecio = 1, CantidadPesoDesglose * NumeroEnvases, CantidadPesoDesglose)
+                                                BaseImponibleReal -= CantidadUdsDesglose * NumeroEnvases
+                                                bDesglosado = True
                                             End If
                                         Else
                                             MsgBox("NO TENGO LOS DATOS EAN DE:  " & CodigoTercero & "-" & CodCentroDesglose & "-" & TipoTerceroDesglose)
@@ -303,14 +305,14 @@ Partial Public Class Doc
                             ' A residue below 1 in absolute value is dropped, so no remainder
                             ' record is written. For example, 0.4 kg left after the breakdown
                             ' counts as fully assigned, but -1.5 is kept.
-                            If Math.Abs(BaseImponibleRealKg) < 1 Then BaseImponibleRealKg = 0
-                            If Math.Abs(BaseImponibleReal) < 1 Then BaseImponibleReal = 0
+                            If bDesglosado AndAlso Math.Abs(BaseImponibleRealKg) < 1 Then BaseImponibleRealKg = 0
+                            If bDesglosado AndAlso Math.Abs(BaseImponibleReal) < 1 Then BaseImponibleReal = 0
                             ' This is the remainder record. When there is no breakdown, or it
                             ' returns no rows, it is the only "4" record for the article and
                             ' carries the full quantity.
                             If (TipoPrecio = 0 And BaseImponibleRealKg <> 0) Or (TipoPrecio <> 0 And BaseImponibleReal <> 0) Then
                                 Dim CantidadKg As String = Format(BaseImponibleRealKg, "")
-                                Dim CantidadPiezas As String = Format(BaseImponibleReal * NumeroEnvases, "")
+                                Dim CantidadPiezas As String = Format(BaseImponibleReal, "")
                                 CantidadPiezas = CantidadPiezas.Replace(SeparadorDecimal, ".")
                                 CantidadKg = CantidadKg.Replace(SeparadorDecimal, ".")
                                 LineaPlana = "4"
