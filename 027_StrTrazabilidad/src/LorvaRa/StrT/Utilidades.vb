@@ -653,6 +653,7 @@ Friend Class Utilidades
                 Case TiposDoc.PedC, TiposDoc.AlbC
 
                     ttApr = StrT.Doc.AlbC.DimeValorCampo(Doc, "FIRMAS_PTES_APR")
+                    ttFac = StrT.Doc.AlbC.DimeValorCampo(Doc, "FIRMAS_PTES_FRA")
             End Select
             'Comprobar que han firmado y meter una actualización por aquí para que actualice el doc y grabe los estados correctamente
             'Cruzando con los perfiles calculados anteriormente que han firmado, calculamos los que quedan.
