@@ -76,7 +76,7 @@ Partial Public Class XF_AlbVCasacion
         Dim SQL As String
         ' TIPO_PRECIO acts as a 0/1 switch: 1 takes units and 0 takes kilos. A line with UD_REAL
         ' 10 and KG_REAL 25.5 counts 10 when TIPO_PRECIO is 1 and 25.5 when it is 0.
-        SQL = "SELECT SUM(L.UD_REAL*L.TIPO_PRECIO + L.KG_REAL*(1-L.TIPO_PRECIO)),L.TIPO_PRECIO"
+        SQL = "SELECT SUM(L.UD_REAL*L.TIPO_PRECIO + L.KG_REAL*(1-L.TIPO_PRECIO)),MAX(L.TIPO_PRECIO)"
         SQL += " FROM TB_PEDIDOS C"
         SQL += " JOIN TB_ELEM_PEDIDO L ON L.COD_PEDIDO=C.COD_PEDIDO"
         SQL += " JOIN ARTICULOS A ON A.COD_ARTICULO=L.COD_ARTICULO"
@@ -98,9 +98,8 @@ Partial Public Class XF_AlbVCasacion
             SQL += " AND NULLIF(A.EsEnvase,0) IS NULL"
         End If
 
-        ' Grouping by TIPO_PRECIO gives one row per price type, so the unit returned follows the
-        ' price type of the row that is read.
-        SQL += " GROUP BY L.TIPO_PRECIO"
+        ' All matched lines are summed in one row. MAX(TIPO_PRECIO) decides the unit returned,
+        ' so with mixed price types one unit applies to the whole sum.
         Dim dr As DataRow = db.DimeDataRow(SQL)
         ' respUnidad is written only when a non-null sum comes back. With no row or a NULL sum,
         ' the caller's value is left as it was and 0 is returned.
@@ -645,6 +644,7 @@ Partial Public Class XF_AlbVCasacion
                 RellenaAlbVCabPteCasar()
             End If
         Catch ex2 As Exception
+            SW.Util.MostrarError(ex2, "")
         End Try
     End Sub
 
