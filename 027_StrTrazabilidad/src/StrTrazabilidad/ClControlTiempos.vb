@@ -92,6 +92,7 @@ Public Class ClControlTiempos
                             Return True
                         Else
                             MsgBox("Error grabando")
+                            Return False
                         End If
                     End If
                 End If
