@@ -191,12 +191,13 @@ Public Class ClFicha
 
     Dim _Actualizando As Boolean
     Function ActualizarControles(Layout As LayoutControl) As Boolean
+        If _Actualizando Then Return True
         Try
-            If _Actualizando Then Return True
             ' Guard against re-entry while the layout is being rebuilt. The Finally block always
             ' clears it, including on the early returns.
             _Actualizando = True
             If Layout Is Nothing Then Return False
+            Layout.BeginUpdate()
             Dim cPadre As Control : cPadre = Layout.Parent
 
             If Not Layout.Visible Then Return True
@@ -208,8 +209,6 @@ Public Class ClFicha
             ' case the groups and items are kept, and only the value and Enabled state of each
             ' existing editor is refreshed from its line.
             If Layout.Controls.Count > 4 Then YaSalvado = True
-
-            Layout.BeginUpdate()
 
             Situar(Layout)
 
@@ -233,7 +232,7 @@ Public Class ClFicha
             ' exact text would not.
             Grupo = "xxxxxxxxxxxxxxxxxx_"
             Dim CtrPadre As LayoutControlGroup : CtrPadre = Nothing
-            For Each DR As DataRow In DtLineas.Rows
+            For Each DR As DataRow In If(DtLineas(), New DataTable).Rows
                 Dim sGrupo As String
                 sGrupo = DR("Grupo").ToString
                 If sGrupo <> Grupo Then
@@ -441,7 +440,9 @@ Public Class ClFicha
                             If InStr(Imagen, "\") = 0 Then Imagen = My.Application.Info.DirectoryPath & "\" & Imagen
                         End If
                         If File.Exists(Imagen) Then
+                            Dim ImagenAnterior As Image = PicEdit.Image
                             PicEdit.Image = Image.FromFile(Imagen)
+                            If ImagenAnterior IsNot Nothing Then ImagenAnterior.Dispose()
                             Exit For
                         End If
                     Next
