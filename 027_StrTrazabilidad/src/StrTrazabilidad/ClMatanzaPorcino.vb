@@ -758,6 +758,8 @@ Namespace StrTrazabilidad
                         Else
                             Exit Do
                         End If
+                    Else
+                        Exit Do
                     End If
                 Loop
 
@@ -1602,6 +1604,7 @@ Optional ByRef FechaCalculo As Date = Nothing) As Double
                         ' first-grade price and the COD_LIQ of the slaughter records are cleared
                         ' afterwards.
                         Cursor.Current = Cursors.WaitCursor
+                        Dim TablaMat As String = TablaMatP(CodLiq)
                         _Sesion.Db.EjecutarSql("UPDATE TB_MAQ_PARTIDAS SET COD_LIQ=NULL WHERE COD_LIQ=" + _Sesion.Db.SQL.PonComillas(CodLiq))
                         _Sesion.Db.EjecutarSql("DELETE FROM TB_LINLIQ WHERE COD_LIQ=" + _Sesion.Db.SQL.PonComillas(CodLiq))
                         _Sesion.Db.EjecutarSql("DELETE FROM TB_CABLIQ WHERE COD_LIQ=" + _Sesion.Db.SQL.PonComillas(CodLiq))
@@ -1609,7 +1612,7 @@ Optional ByRef FechaCalculo As Date = Nothing) As Double
                         Cursor.Current = Cursors.Default
 
                         _Sesion.Db.EjecutarSql("DELETE FROM TB_PRECIOS_PRIMERA WHERE COD_LIQ=" + _Sesion.Db.SQL.PonComillas(CodLiq))
-                        _Sesion.Db.EjecutarSql("UPDATE " + TablaMatP(CodLiq) + " SET COD_LIQ=NULL WHERE COD_LIQ=" + _Sesion.Db.SQL.PonComillas(CodLiq))
+                        _Sesion.Db.EjecutarSql("UPDATE " + TablaMat + " SET COD_LIQ=NULL WHERE COD_LIQ=" + _Sesion.Db.SQL.PonComillas(CodLiq))
                         Util.DarMensaje("Maq. actualizada")
                         Cursor.Current = Cursors.Default
                         Return True
