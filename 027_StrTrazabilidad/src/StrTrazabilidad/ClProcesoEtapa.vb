@@ -16,7 +16,7 @@ Public Class ClProcesoEtapa
                                    Optional ByRef RespDuracionHoras As Integer = 0,
                                    Optional ByRef RespControlPesoEntrada As Boolean = False,
                                    Optional ByRef RespControlPesoSalida As Boolean = False,
-                                   Optional RespControlTiempos As Boolean = False,
+                                   Optional ByRef RespControlTiempos As Boolean = False,
                                    Optional ByRef RespFmtEtiEntrada As String = "",
                                    Optional ByRef RespFmtEtiSalida As String = "") As Boolean
     ' Returns True only when a row for Etapa is found; an empty Etapa, no row or an error give
