@@ -133,7 +133,7 @@ Partial Public Class Doc
                                 ' whole net weight is kept, the proposed tare is the full original
                                 ' tare.
                                 If vv = PesoNeto Then TaraNueva = Format(Tara, "")
-                                If StrInputBox("Tara que sale (había originalmente " & Tara & ")", TaraNueva, False) Then
+                                If Not StrInputBox("Tara que sale (había originalmente " & Tara & ")", TaraNueva, False) Then
                                     MsgBox("Cancelado")
                                     Return ""
                                 End If
@@ -325,7 +325,7 @@ Partial Public Class Doc
                 Dim NewBrutoS As Double = BrutoS * Pbultos
                 Dim NewTaraS As Double = TaraS * Pbultos
                 Dim NewBrutoSDepo As Double = BrutoS - NewBrutoS
-                Dim NewTaraSDepo As Double = TaraS - Tara
+                Dim NewTaraSDepo As Double = TaraS - NewTaraS
 
                 ' The new element's gross is net plus tare, and its notes point back to the
                 ' original weighing.
