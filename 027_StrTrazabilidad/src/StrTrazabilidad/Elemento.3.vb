@@ -138,6 +138,7 @@ Partial Class Elemento
 
 #End Region
             End If
+            Return True
 
         Catch ex As Exception
             MostrarError(ex, "")
