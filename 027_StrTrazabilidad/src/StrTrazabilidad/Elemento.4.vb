@@ -476,7 +476,7 @@ Partial Friend Class Elemento
             Dim vTabla As String
             vTabla = _ST.Core.ParametroConfiguracion("TablaDuplicaElemento")
             '20191115  No duplicamos las piezas en las tablas adicionales
-            If IdForzado.Length < 5 Then vTabla = ""
+            If IdForzado <> "" AndAlso IdForzado.Length < 5 Then vTabla = ""
             If vTabla <> "" Then
                 Dim vNuevoDuplicado As Object
                 vNuevoDuplicado = _Sesion.Db.NuevoRegistro(vTabla, LCampos, LValores)
