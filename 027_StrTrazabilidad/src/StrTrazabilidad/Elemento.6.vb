@@ -365,10 +365,11 @@ Partial Class Elemento
         Try
             ' An empty ID returns False without opening the modal edit form.
             If Id = "" Then Exit Function
-            Dim UnElemento As New FElemento
-            UnElemento.Id = Id
-            UnElemento.z_Tabla = Tabla
-            UnElemento.ShowDialog()
+            Using UnElemento As New FElemento
+                UnElemento.Id = Id
+                UnElemento.z_Tabla = Tabla
+                UnElemento.ShowDialog()
+            End Using
             Return True
         Catch ex As Exception
             MostrarError(ex, "")
