@@ -86,10 +86,16 @@ Partial Friend Class Elemento
                     PesoMin = Sesion.Db.A_Double(sqlret(2))
                     If PesoMin = 0 Then PesoMin = ST.Core.ParametroConfiguracion("PesoMinimo").A_Double
                     If PesoMax <> 0 Then
-                        If Peso > PesoMax Then MsgBox("Se ha superado el peso máximo: " & Peso & " > " & PesoMax & vbNewLine & "-OPERACION CANCELADA-") : Return ""
+                        If Peso > PesoMax Then
+                            If Not OmitirMensajes Then MsgBox("Se ha superado el peso máximo: " & Peso & " > " & PesoMax & vbNewLine & "-OPERACION CANCELADA-")
+                            Return ""
+                        End If
                     End If
                     If PesoMin <> 0 Then
-                        If Peso < PesoMin Then MsgBox("No se ha llegado al peso mínimo: " & Peso & " < " & PesoMin & vbNewLine & "-OPERACION CANCELADA-") : Return ""
+                        If Peso < PesoMin Then
+                            If Not OmitirMensajes Then MsgBox("No se ha llegado al peso mínimo: " & Peso & " < " & PesoMin & vbNewLine & "-OPERACION CANCELADA-")
+                            Return ""
+                        End If
                     End If
                 End If
 
@@ -234,6 +240,7 @@ Partial Friend Class Elemento
                 Dim Sql As String = "SELECT * FROM TbDesgloseObs ORDER BY Orden,ObsDesglose"
                 Dim Frm As New FGrDatos()
                 Frm.MostrarLista(Sesion.Db, Sql, "Observaciones predefinidas en desglose de pesadas", False, True, True, False, True, Nothing)
+                Return True
             Catch ex As Exception
                 Util.MostrarError(ex, "")
             End Try
@@ -275,6 +282,7 @@ Partial Friend Class Elemento
                 Return NumElem
             Catch ex As Exception
                 Util.MostrarError(ex, "")
+                Return -1
             End Try
         End Function
 
