@@ -148,11 +148,14 @@ Public Class FAgruparEnCajas
                             DEtiquetaArt = True
                         End If
 
-                        ' This test matches the prefix for any row number. While any
-                        ' {GRUP_IDIO...} text remains in the format, the pass counts as having
-                        ' found something.
+                        ' This test matches only the language slots of the current row. Rows
+                        ' past the end of LVArt blank their language slots.
                         LComentario = "{GRUP_IDIO"
-                        If InStr(FormatoEtiqueta, LComentario) > 0 Then
+                        Dim LHayIdio As Boolean = False
+                        For J = 2 To 9
+                            If InStr(FormatoEtiqueta, LComentario & CStr(J) & Format(i, "00") & "}") > 0 Then LHayIdio = True
+                        Next J
+                        If LHayIdio Then
                             DEtiquetaArt = True
                             Dim LCampos = ""
                             For J = 2 To 9
@@ -163,11 +166,15 @@ Public Class FAgruparEnCajas
                                                                                                 LCampos)
                             If Not LValorCampos Is Nothing Then
                                 For J = 2 To 9
-                                    Codigos(J) = LValorCampos(J).ToString
+                                    Codigos(J) = LValorCampos(J - 2).ToString
                                     LComentario = "{GRUP_IDIO" & CStr(J) & Format(i, "00") & "}"
                                     FormatoEtiqueta = FormatoEtiqueta.Replace(LComentario, Codigos(J))
                                 Next J
-
+                            Else
+                                For J = 2 To 9
+                                    LComentario = "{GRUP_IDIO" & CStr(J) & Format(i, "00") & "}"
+                                    FormatoEtiqueta = FormatoEtiqueta.Replace(LComentario, "")
+                                Next J
                             End If
                         End If
 
@@ -271,6 +278,7 @@ Public Class FAgruparEnCajas
 
 
         Catch ex As Exception
+            MostrarError(ex, "")
         End Try
     End Sub
 
@@ -438,6 +446,8 @@ Public Class FAgruparEnCajas
                                     Familia = _ST.Core.Empresa.Articulos.ValorCampo(LCodigoArt, "Familia", False).ToString
                                     If Familia <> LFamilia.Text Then LFamilia.Text = "--"
                                 Case Else
+                                    Familia = _ST.Core.Empresa.Articulos.ValorCampo(LCodigoArt, "Familia", False).ToString
+                                    If Familia <> LFamilia.Text Then LFamilia.Text = "--"
                                     LArticulo_1.Text = ""
                                     LArticulo_0.Text = "--"
                             End Select
@@ -521,7 +531,7 @@ Public Class FAgruparEnCajas
                     End If
             End Select
         Catch ex As Exception
-
+            MostrarError(ex, "")
         End Try
     End Sub
 
@@ -669,8 +679,8 @@ Public Class FAgruparEnCajas
                 ' group had every article present.
                 If R_Grupo <> SGrupo Then
                     If (Not Mierror) And j > 0 Then
-                        LGrupo.Text = R_Grupo
-                        Return R_Grupo
+                        LGrupo.Text = SGrupo
+                        Return SGrupo
                     Else
                         j = 0
                         Mierror = False
