@@ -1499,7 +1499,7 @@ Partial Class FAlbCEditar
         Me.TNumero.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.TNumero.ForeColor = System.Drawing.SystemColors.ActiveCaption
         Me.TNumero.Location = New System.Drawing.Point(112, 40)
-        Me.TNumero.MaxLength = 2
+        Me.TNumero.MaxLength = 0
         Me.TNumero.Name = "TNumero"
         Me.TNumero.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.TNumero.Size = New System.Drawing.Size(66, 20)
