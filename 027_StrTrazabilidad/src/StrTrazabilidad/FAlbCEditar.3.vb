@@ -315,6 +315,7 @@ Partial Friend Class FAlbCEditar
                 CType(StrGrLineas.StrGr, DataGridView)(_ColPrecio, Fila).Value = Format(PVP, "")
             End If
             ColocaImporteLinea(Fila)
+            Return True
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try
@@ -424,7 +425,7 @@ Partial Friend Class FAlbCEditar
                 ' Line numbers are rewritten as 1 to n in row order, so a gap or a moved row is
                 ' renumbered.
                 Dim L As Integer = i + 1
-                Dim V As String = Fila.Cells(_ColLinea).Value.ToString
+                Dim V As String = Convert.ToString(Fila.Cells(_ColLinea).Value)
                 If V = "" Then Fila.Cells(_ColLinea).Value = L
                 If Fila.Cells(_ColLinea).Value Is Nothing Then
                     Fila.Cells(_ColLinea).Value = L
