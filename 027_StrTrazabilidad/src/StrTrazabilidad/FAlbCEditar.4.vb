@@ -87,6 +87,7 @@ Partial Friend Class FAlbCEditar
                     End If
                 End If
             End If
+            If TParte.Text = "" Then Exit Sub
             Dim strSql As String
             strSql = "SELECT PARTE FROM TB_PARTES WHERE PARTE='" & Replace(TParte.Text, "'", "''") & "'"
             Dim Valores() As Object = _Sesion.Db.DimeValorCampos(strSql)
@@ -313,8 +314,8 @@ Partial Friend Class FAlbCEditar
                     Dim RefOrigen As String = TRefOrigen.Text
 
                     ' The G_ fields are written only by this update, so on a new header they are
-                    ' stored only when one of these four values is set.
-                    If (TRefTercero.Text <> "") Or (Almacen <> "") Or (ProvOrigen <> "") Or (RefOrigen <> "") Then
+                    ' stored only when one of these values is set.
+                    If (TRefTercero.Text <> "") Or (Almacen <> "") Or (ProvOrigen <> "") Or (RefOrigen <> "") Or (TGenNif.Text <> "") Or (TGenRazonSocial.Text <> "") Or (TGenContacto.Text <> "") Or (TGenDireccion.Text <> "") Or (TGenCodPostal.Text <> "") Or (TGenPoblacion.Text <> "") Or (TGenCodProvincia.Text <> "") Or (TGenProvincia.Text <> "") Or (TGenTelefono.Text <> "") Or (TGenEmail.Text <> "") Then
                         Dim strSql As String
                         strSql = "UPDATE " & _TablaC
                         strSql = strSql & " SET REF_TERCERO=" & _Sesion.Db.SQL.PonComillas(TRefTercero.Text)
@@ -424,7 +425,7 @@ Partial Friend Class FAlbCEditar
         Catch ex As Exception
             Util.MostrarError(ex, "")
         Finally
-            TSL_Info.Text = ""
+            If TSL_Info.Text <> "Documento grabado" Then TSL_Info.Text = ""
             Cursor.Current = Cursors.Default
         End Try
     End Function
