@@ -124,8 +124,8 @@ Partial Friend Class FAlbCEditar
                 Return True
             End If
 
-            ' This count excludes the last grid row and is taken before any zero lines are removed
-            ' below.
+            ' This count excludes the last grid row and is taken again after any zero lines are
+            ' removed below.
             Dim NumFilas As Integer = StrGrLineas.StrGr.RowCount - 1
 
             If _CodigoPedido <> "" And _EsPedido Then
@@ -154,6 +154,7 @@ Partial Friend Class FAlbCEditar
                                 StrGrLineas.StrGr.Rows.RemoveAt(Fila)
                             End If
                         Next
+                        NumFilas = StrGrLineas.StrGr.RowCount - 1
                         ' The pruned grid is saved here, before the header is saved through
                         ' GrabarPedido.
                         GrabaLineas()
@@ -228,7 +229,7 @@ Partial Friend Class FAlbCEditar
                 End If
 
                 '27/07/2018: BUG, ME GRABABA EL AVISO DE CORREO ANTES DE IMPRIMIR
-                If Not _EstaCerrado Then
+                If Not _EstaCerrado AndAlso _EsPedido Then
                     ' Finalizar runs after the print prompts, so any printing happens before this
                     ' step.
                     If _EsNuevo Then
