@@ -252,7 +252,7 @@ Partial Class FAlbCLista
             LSeleccionSumaCampo.Text = ""
             LNumeroRegistrosSeleccionados.Text = ""
             LInfo.Text = "Rellenando.."
-            _StrGrid.CodigoLista = CodigoLista
+            If CodigoLista <> "" And CodigoLista <> "(Defecto)" Then _StrGrid.CodigoLista = CodigoLista
             If _StrGrid.RellenaLista(SSQL) = False Then
                 If _StrGrid.ErrorEx IsNot Nothing Then
                     MsgBox(_StrGrid.ErrorEx.ToString)
@@ -291,7 +291,7 @@ Partial Class FAlbCLista
             Cursor.Current = Cursors.WaitCursor
             '
             LInfo.Text = "Filtrando.."
-            Dim CodigoLista As String = SW.Form.Control.Combo.CodigoSeleccionado(CoLista, "")
+            Dim CodigoLista As String = SW.Form.Control.Combo.CodigoSeleccionado(CoListaLin, "")
             Dim Where As String = ""
             _UltimoFiltro = DimeFiltro("C", "L", False, True, lArticulos, "T")
             If CodigoLista = "" Or CodigoLista = "(Defecto)" Then
@@ -348,7 +348,7 @@ Partial Class FAlbCLista
             LNumeroRegistrosSeleccionados.Text = ""
             '
             LInfo.Text = "Rellenando.."
-            _StrGridLineas.CodigoLista = CodigoLista
+            If CodigoLista <> "" And CodigoLista <> "(Defecto)" Then _StrGridLineas.CodigoLista = CodigoLista
             If _StrGridLineas.RellenaLista(SSQL) = False Then
                 If _StrGridLineas.ErrorEx IsNot Nothing Then
                     MsgBox(_StrGridLineas.ErrorEx.ToString)
@@ -372,7 +372,7 @@ Partial Class FAlbCLista
             SSQL = SSQL.Replace("{Filtro}", _UltimoFiltro)
             If _UltimoFiltro = "" Then SSQL = SSQL.Replace("{WFiltro}", "") Else SSQL = SSQL.Replace("{WFiltro}", " WHERE " & _UltimoFiltro)
             '
-            _StrGrid.PonFormato(Formatos_DS)
+            If XtraTabControl1.SelectedTabPageIndex = 1 Then _StrGridLineas.PonFormato(Formatos_DS) Else _StrGrid.PonFormato(Formatos_DS)
             '
             Return True
         Catch ex As Exception
