@@ -158,10 +158,11 @@ Partial Friend Class FAlbVAgruparEnFra
 
     Private Sub OCliente_3_CheckedChanged(sender As Object, e As EventArgs) Handles OCliente_3.CheckedChanged
         Try
+            ' CheckedChanged fires on unchecking as well, so nothing is applied when the option is
+            ' cleared.
+            If Not OCliente_3.Checked Then Exit Sub
             ChCentroDado.Visible = False
             TCentro.Visible = True
-            ' CheckedChanged fires on unchecking as well, so this also runs when the option is
-            ' cleared.
             OOrden_4.Checked = True
         Catch ex As Exception
             MostrarError(ex, "")
