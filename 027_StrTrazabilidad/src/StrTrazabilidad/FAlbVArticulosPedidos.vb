@@ -132,7 +132,7 @@ Public Class FAlbVArticulosPedidos
                 SW.Util.DarMensaje("Seleccione cliente")
             End If
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex, "")
         End Try
 
 
