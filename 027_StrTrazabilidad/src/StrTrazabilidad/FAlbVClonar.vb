@@ -162,6 +162,8 @@ Public Class FAlbVClonar
     Private Sub ChGenerarPedido_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChGenerarPedido.CheckedChanged
         If ChGenerarPedido.Checked Then
             ChCambiarSigno.Visible = False
+        Else
+            ChCambiarSigno.Visible = True
         End If
     End Sub
 End Class
