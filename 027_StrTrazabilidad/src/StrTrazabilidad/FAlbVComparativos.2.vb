@@ -243,7 +243,7 @@ Partial Public Class FAlbVComparativos
                 If txt_0 <> "" Or txt_1 <> "" Then
                     lBorr = False
                 Else
-                    For t = 2 To LV.Columns.Count
+                    For t = 2 To LV.Columns.Count - 1
                         If LV.Items(ixI).SubItems(t).Text <> "" Then
                             lBorr = False
                             Exit For
