@@ -396,7 +396,7 @@ Partial Public Class FAlbVComparativos
                                 Dim dTable As DataTable = _Sesion.Db.DataTable(sQW, Nothing, "Table", False)
                                 For Each dRow As DataRow In dTable.Rows
                                     Dim sItemLV As String = dRow.Item(0).ToString
-                                    Dim bEncontrado As Boolean = False, nInsertarAntes As Integer = 0
+                                    Dim bEncontrado As Boolean = False, nInsertarAntes As Integer = -1
                                     ' Rows are kept in ascending key order, and the search stops
                                     ' at the first key equal to or greater than this one. The last
                                     ' two items, the separator and totals lines, are left out of
@@ -416,7 +416,7 @@ Partial Public Class FAlbVComparativos
                                         ' When no greater key is found, the new row goes just
                                         ' above the separator line, so the two closing lines stay
                                         ' at the bottom.
-                                        If nInsertarAntes = 0 Then nInsertarAntes = LV.Items.Count - 2
+                                        If nInsertarAntes = -1 Then nInsertarAntes = LV.Items.Count - 2
                                         Dim oNewItem As New ListViewItem
                                         oNewItem.Text = sItemLV
                                         ' A new row gets its name and blanks for the earlier
@@ -460,9 +460,9 @@ Partial Public Class FAlbVComparativos
                                     End If
                                 End With
                             End If
-                            ' The loop stops only after a period whose end passes dHasta. That
-                            ' last period is queried in full, not cut at dHasta.
-                            If dFLimite > dHasta Then
+                            ' The loop stops only after a period whose end reaches or passes
+                            ' dHasta. That last period is queried in full, not cut at dHasta.
+                            If dFLimite >= dHasta Then
                                 Exit Do
                             Else
                                 dDesde = DateAdd(DateInterval.Day, 1, dFLimite)
