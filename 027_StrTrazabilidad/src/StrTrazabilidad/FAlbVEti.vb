@@ -15,7 +15,7 @@ Public Class FAlbVEti
 
     ''' <summary>
     ''' KeyPreview is set on the form, so these function keys arrive here even while a text box has
-    ''' focus. Any exception from a key action is discarded without a message.
+    ''' focus. Any exception from a key action is shown to the user.
     ''' </summary>
     Private Sub FAlbVEti_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
@@ -59,7 +59,7 @@ Public Class FAlbVEti
 
             End Select
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
