@@ -252,11 +252,6 @@ Partial Public Class FAlbVLista
 
                 End Select
 
-                ' This runs after the invoice Select, so GrFFacturacion ends up hidden and
-                ' disabled in every branch where VerControles is True.
-                GrFFacturacion.Enabled = False
-                GrFFacturacion.Visible = False
-
             End If
 
             Return True
@@ -337,8 +332,8 @@ Partial Public Class FAlbVLista
             L.PropColumnas = {New PropiedadesColumnas With {.Columna = 2, .Formato = "#,###,##0", .Sumar = True},
                New PropiedadesColumnas With {.Columna = 3, .Formato = _ST.Core.FormatoPeso, .Sumar = True},
                New PropiedadesColumnas With {.Columna = 4, .Formato = FormatoM, .Sumar = True},
-               New PropiedadesColumnas With {.Columna = 5, .Formato = FormatoM, .Sumar = True},
-               New PropiedadesColumnas With {.Columna = 6, .Formato = FormatoM, .Sumar = True}}
+               New PropiedadesColumnas With {.Columna = 5, .Formato = FormatoM},
+               New PropiedadesColumnas With {.Columna = 6, .Formato = FormatoM}}
 
             Dim Ttil As String
             Ttil = "Liquidación provisional AGENTE '" & Agente & "' "
@@ -467,7 +462,7 @@ Partial Public Class FAlbVLista
                 ' assigned.
                 If Cod <> "" Then
 
-                    MsgBox(CambiarSeleccion(Seleccion, Empresa.Docs.TablaAlbVCab, "EXPEDIENTE", "Expediente", True, "", "", "COD_PEDIDO", LInfo) & " ASIGNADOS")
+                    MsgBox(CambiarSeleccion(Seleccion, Empresa.Docs.TablaAlbVCab, "EXPEDIENTE", "Expediente", True, Cod, "", "COD_PEDIDO", LInfo) & " ASIGNADOS")
 
                 Else
 
