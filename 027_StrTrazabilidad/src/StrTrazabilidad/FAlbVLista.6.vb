@@ -155,10 +155,10 @@ Partial Public Class FAlbVLista
 
     Private Sub ClientesQueNoHanCompradoDesdeUnaFechaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClientesQueNoHanCompradoDesdeUnaFechaToolStripMenuItem.Click
         Try
-            ' The prefilled date is today plus 30 days, in the current culture's short date
+            ' The prefilled date is today minus 30 days, in the current culture's short date
             ' format. The user may edit it. If CDate cannot parse the text, it throws and the
             ' error is shown by the handler below.
-            Dim sFecha As String = Format(DateAdd(DateInterval.Day, 30, Now), "d")
+            Dim sFecha As String = Format(DateAdd(DateInterval.Day, -30, Now), "d")
 
             If Util.StrInputBox("Clientes que no han comprado desde:", sFecha) Then
 
@@ -253,6 +253,8 @@ Partial Public Class FAlbVLista
                 If Util.MostrarCalendario(sFecha) Then
                     Dim sLista As New SW.FListaMensajes
                     Dim bImprimir As Boolean = False
+                    ' bTarifa goes to ClonarAlbV as MantenerPrecios, so it is set when the user
+                    ' answers No and the original prices are kept.
                     Dim bTarifa As Boolean = False
                     If MsgBox("¿Imprimo los pedidos generados?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         bImprimir = True
@@ -516,7 +518,7 @@ Partial Public Class FAlbVLista
                 End If
             End If
         Catch ex As Exception
-
+            Util.MostrarError(ex)
         End Try
     End Sub
 
