@@ -122,7 +122,7 @@ Public Class FrmMaestro_Inspecciones
         Try
             ' Tag holds the dock style saved at closing. If it cannot be converted, the error is
             ' ignored and the panel stays docked Left from Load.
-            Me.DckPnl_Filtros.Dock = CType(Me.DckPnl_Filtros.Tag, DevExpress.XtraBars.Docking.DockingStyle)
+            If Me.DckPnl_Filtros.Tag IsNot Nothing Then Me.DckPnl_Filtros.Dock = CType(Me.DckPnl_Filtros.Tag, DevExpress.XtraBars.Docking.DockingStyle)
         Catch ex As Exception
 
         End Try

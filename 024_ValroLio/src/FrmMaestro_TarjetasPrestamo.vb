@@ -92,7 +92,7 @@ Public Class FrmMaestro_TarjetasPrestamo
         Try
             ' Load forces Left/AutoHide first, then this applies the saved side. If the cast
             ' fails, the Load docking stays in place.
-            DckPnl_Filtros.Dock = CType(DckPnl_Filtros.Tag, DevExpress.XtraBars.Docking.DockingStyle)
+            If DckPnl_Filtros.Tag IsNot Nothing Then DckPnl_Filtros.Dock = CType(DckPnl_Filtros.Tag, DevExpress.XtraBars.Docking.DockingStyle)
         Catch ex As Exception
 
         End Try
