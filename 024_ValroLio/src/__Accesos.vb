@@ -151,8 +151,8 @@ Public Class __Accesos
     ''' has closed.
     ''' </summary>
     Private Sub FEdicion_FormClosing(sender As Object, e As FormClosingEventArgs)
-        RemoveHandler _FEdicion.FormClosing, AddressOf FEdicion_FormClosing
-        _FEdicion = Nothing
+        RemoveHandler DirectCast(sender, NorsaNia.FEdicion).FormClosing, AddressOf FEdicion_FormClosing
+        If _FEdicion Is sender Then _FEdicion = Nothing
     End Sub
     ''' <summary>
     ''' Configures the Hora editor for time only, and prefills new entries from drJornada.
@@ -619,7 +619,7 @@ Public Class __Accesos
                     If drExistente Is Nothing Then
                         ' Nuevo reports its own errors and returns Nothing, which converts to 0
                         ' here. That raises the exception below and rolls back the whole day.
-                        Dim IdAcceso As Integer = Me.Nuevo(Campos_, Valores_)
+                        Dim IdAcceso As Integer = MyBase.Nuevo(Campos_, Valores_)
                         ImportarAdv_ = (IdAcceso <> 0)
                     End If
 

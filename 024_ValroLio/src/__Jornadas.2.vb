@@ -138,8 +138,8 @@ Partial Public Class __Jornadas
         ' The handler is removed before the reference is dropped, so the closed form no longer
         ' holds this object through the delegate. Clearing _FEdicion stops later inserts and
         ' updates from reading a closed form's layout.
-        RemoveHandler _FEdicion.FormClosing, AddressOf FEdicion_FormClosing
-        _FEdicion = Nothing
+        RemoveHandler DirectCast(sender, NorsaNia.FEdicion).FormClosing, AddressOf FEdicion_FormClosing
+        If _FEdicion Is sender Then _FEdicion = Nothing
     End Sub
 
     Public Overrides Function WinForm_EdicionRelleno(ByVal ff As NorsaNia.FEdicion) As Boolean

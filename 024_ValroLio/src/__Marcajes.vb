@@ -175,8 +175,8 @@ Public Class __Marcajes
     ''' has closed.
     ''' </summary>
     Private Sub FEdicion_FormClosing(sender As Object, e As FormClosingEventArgs)
-        RemoveHandler _FEdicion.FormClosing, AddressOf FEdicion_FormClosing
-        _FEdicion = Nothing
+        RemoveHandler DirectCast(sender, NorsaNia.FEdicion).FormClosing, AddressOf FEdicion_FormClosing
+        If _FEdicion Is sender Then _FEdicion = Nothing
 
     End Sub
     Overrides Function WinForm_EdicionRelleno(ff As NorsaNia.FEdicion) As Boolean
