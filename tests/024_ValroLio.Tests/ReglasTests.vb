@@ -144,6 +144,33 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub ReprocesarUnaJornadaPendienteNoRepiteSusAccesos()
+        Using b As New Base
+            Dim d = b.Lunes
+            TrabajosTests.DiaConUnMarcajeDeMenos(b, d)
+            Dim j = b.Jornada("E001", d)
+            Assert.Equal("Pendiente", j("Estado"))
+            Assert.True(b.Fichajes.Jornadas.Procesar_MarcajesConAcceso(d, d))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM RH_JornadasAccesos WHERE IdJornada = " & j("IdJornada").ToString))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElFiltroDeUnaEstructuraNoTomaLaHermanaDeCodigoMasLargo()
+        Using b As New Base
+            b.Db.NuevoRegistro("RH_Estructuras", {"Estructura", "Nombre", "Orden"}, {"PROD", "Producción", 1})
+            b.Db.NuevoRegistro("RH_Estructuras", {"Estructura", "Nombre", "Orden"}, {"PRODX", "Producción externa", 2})
+            b.Db.NuevoRegistro("RH_Estructuras", {"Estructura", "Nombre", "Orden", "Padre"}, {"PRODX1", "Línea externa", 1, "PRODX"})
+            Dim f = b.Fichajes.Jornadas.WinForm_Maestro(Nothing, "")
+            f.Show()
+            Dim cb = CType(f.Controls.Find("cb_Estructura", True)(0), DevExpress.XtraEditors.ComboBoxEdit)
+            Dim valor = Function(e As String) cb.Properties.Items.Cast(Of Object).First(Function(i) i.ToString = e).Value.ToString
+            Assert.Equal("'PROD'", valor("PROD"))
+            Assert.Equal("'PRODX','PRODX1'", valor("PRODX"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LaListaDeErroresNoRepiteCodigos()
         Dim l As New __Errores.ErrorList("", ","c)
         l.AddItem("Marcajes") : l.AddItem(" Marcajes ") : l.AddItem("Incidencias")
