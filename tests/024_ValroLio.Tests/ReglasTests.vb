@@ -47,6 +47,37 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub DosEntradasSeguidasDejanLaJornadaPendiente()
+        Using b As New Base
+            b.Empleado("E001")
+            Dim d = b.Lunes
+            b.Marcaje("E001", d, "08:00", "E") : b.Marcaje("E001", d, "12:30", "E") : b.Marcaje("E001", d, "16:30", "S")
+            b.Fichajes.Marcajes.ImportarAdv(d, d)
+            b.Fichajes.Jornadas.Procesar_MarcajesSinAcceso(d, d)
+            Dim j = b.Jornada("E001", d)
+            Assert.Equal("Pendiente|Tipo Marcaje|Marcajes", String.Join("|", j("Estado"), j("TipoMotivo"), j("Errores")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnTurnoDeNocheNoTieneDescansoEntreSalidaYEntrada()
+        Using b As New Base
+            b.Empleado("E001")
+            Dim d = b.Lunes.AddDays(1)
+            b.Marcaje("E001", d.AddDays(-1), "22:00", "E")
+            b.Marcaje("E001", d, "06:00", "S") : b.Marcaje("E001", d, "22:00", "E")
+            b.Marcaje("E001", d.AddDays(1), "06:00", "S")
+            b.Fichajes.Marcajes.ImportarAdv(d.AddDays(-1), d.AddDays(1))
+            b.Fichajes.Jornadas.Procesar_MarcajesSinAcceso(d, d)
+            Dim j = b.Jornada("E001", d)
+            Assert.Equal("Definitivo", j("Estado"))
+            Assert.Equal(8D, CDec(j("HorasJornada")))
+            Assert.Equal(0D, CDec(j("HorasDescanso")))
+            Assert.Equal(d.AddHours(6), CDate(j("MarcajeSalida")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UnaJornadaDefinitivaNoCambiaAlProcesarDeNuevo()
         Using b As New Base
             b.Empleado("E001")
