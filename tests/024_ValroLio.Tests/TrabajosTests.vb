@@ -151,6 +151,34 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub MarcaDefinitivaLaJornadaSeleccionadaAunqueElCursorEsteEnOtra()
+        Using b As New Base
+            b.Empleado("E001")
+            Dim d = b.Lunes
+            For Each x In {d, d.AddDays(1)}
+                b.Acceso("E001", x, "07:55", "E") : b.Acceso("E001", x, "16:10", "S")
+                b.Marcaje("E001", x, "08:00", "E") : b.Marcaje("E001", x, "12:00", "S") : b.Marcaje("E001", x, "12:30", "E")
+            Next
+            b.Fichajes.Accesos.ImportarAdv(d, d.AddDays(1))
+            b.Fichajes.Marcajes.ImportarAdv(d, d.AddDays(1))
+            b.Fichajes.Jornadas.Procesar_MarcajesConAcceso(d, d.AddDays(1))
+            Dim lunes = CInt(b.Jornada("E001", d)("IdJornada")), martes = CInt(b.Jornada("E001", d.AddDays(1))("IdJornada"))
+            Dim f = b.Fichajes.Jornadas.WinForm_Maestro(Nothing, "")
+            f.Show()
+            CType(f.Controls.Find("ce_FechaDesde", True)(0), DevExpress.XtraEditors.DateEdit).DateTime = d
+            Dim v = f.StrGrid.GridV
+            Dim fila = Function(id As Integer) Enumerable.Range(0, v.RowCount).First(Function(h) CInt(v.GetRowCellValue(h, "IdJornada")) = id)
+            v.FocusedRowHandle = fila(lunes)
+            v.ClearSelection()
+            v.SelectRow(fila(martes))
+            b.Aceptar(DialogResult.Yes) : b.Aceptar()
+            Base.PulsarMenu(f.Bar_BSI_Seleccion, "Marcar Definitivo")
+            Assert.Equal("Definitivo", b.Fichajes.Jornadas.DataRow(martes, False)("Estado"))
+            Assert.Equal("Pendiente", b.Fichajes.Jornadas.DataRow(lunes, False)("Estado"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ImportaLosFichajesDeLosTerminalesDeInspeccion()
         Using b As New Base
             Dim d = b.Lunes
