@@ -160,6 +160,19 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub LasVacacionesEnUnDiaDeDescansoQuedanPendientes()
+        Using b As New Base
+            b.Empleado("E002")
+            Dim sabado = b.Lunes.AddDays(5)
+            b.Fichajes.Jornadas.Nuevo({"Empleado", "Fecha", "Estado"}, {"E002", sabado, "Previsto"})
+            b.Db.NuevoRegistro("RH_MovVacacionesBolsa", {"Empleado", "Tipo", "Concepto", "Fecha", "Numero"}, {"E002", "V", "Solicitud", sabado, 1})
+            Assert.True(b.Fichajes.Jornadas.Procesar_VacacionesBolsa(sabado, sabado))
+            Dim j = b.Jornada("E002", sabado)
+            Assert.Equal("Pendiente|Descanso|VacacionesBolsa", String.Join("|", j("Estado"), j("CalendarioTipo"), j("Errores")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LosDiasPrevistosPasadosSeCierran()
         Using b As New Base
             b.Empleado("E001")
