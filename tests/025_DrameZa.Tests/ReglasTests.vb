@@ -99,6 +99,16 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub Recursos_NumeroNuevoTrasElMayor()
+        Using b As New Base
+            Dim rec As New __Recursos(b.Db)
+            Assert.Equal(1, rec.GuardarNuevo("CLI", 2, 3, __Recursos.tipos.Grafico, "Barras", "A"))
+            Assert.Equal(2, rec.GuardarNuevo("CLI", 2, 3, __Recursos.tipos.Grafico, "Barras", "B"))
+            Assert.Equal(3, rec.GuardarNuevo("CLI", 2, 3, __Recursos.tipos.Grafico, "Barras", "C"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub InformeInexistente_NoSeImprime()
         Using b As New Base
             Dim ci As New ControlImpresion(b.Db)

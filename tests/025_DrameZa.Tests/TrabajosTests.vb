@@ -51,6 +51,21 @@ Public Class TrabajosTests
         End Using
     End Sub
 
+    ' A line section with a unique field prints a row only when that field differs from the row
+    ' before: the second customer, named as the first, takes no page of its own.
+    <Fact>
+    Public Sub Pdf_CampoUnicoNoRepiteLaFilaIgualALaAnterior()
+        Using b As New Base
+            b.Db.EjecutarSql("UPDATE CLIENTES SET NOMBRE='Carnicas Martin' WHERE COD='C2'")
+            b.Db.EjecutarSql("UPDATE ZI_SECCIONES SET CAMPO_UNICO='NOMBRE' WHERE INFORME='CLI' AND SECCION=2")
+            Dim archivo As String = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString("N") & ".pdf")
+            Dim ci As New ControlImpresion(b.Db)
+            Assert.True(ci.NuevoDocumento("CLI", ""))
+            Assert.True(ci.ImprimeDocumentos(New ControlImpresion.ConfiguracionImpresion With {.GenerarPdf = True, .ArchivoPdf = archivo}))
+            Assert.Equal(2, Base.Paginas(archivo))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Diseno_CampoNuevoSeMueveDesdeSuTextoADondeSeSuelta()
         Using b As New Base
