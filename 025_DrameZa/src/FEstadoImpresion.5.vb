@@ -424,6 +424,12 @@ Partial Public Class FEstadoImpresion
 
                                     SQL = ReemplazaVariablesPrograma(SQL, Variables, _InformeActual, _Inf_CopiaActual, DB.TipoConexion)
 
+                                    ' Text values of the row stand inside SQL literals, so their quotes are doubled first.
+                                    If DR IsNot Nothing Then
+                                        For Each Col As DataColumn In DR.Table.Columns
+                                            If Col.DataType Is GetType(String) AndAlso Not IsDBNull(DR(Col)) Then SQL = Strings.Replace(SQL, "##" & Col.ColumnName & "##", DR(Col).ToString.Replace("'", "''"), 1, -1, CompareMethod.Text)
+                                        Next
+                                    End If
                                     Datos.ReemplazarCamposEntreTexto(SQL, DR, DB.TipoConexion, "##", "##", False) 'Campos entre ##cod##
 
                                     Try
