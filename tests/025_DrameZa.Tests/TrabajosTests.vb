@@ -88,6 +88,26 @@ Public Class TrabajosTests
         End Using
     End Sub
 
+    ' Objeto › Orden with nothing selected changes the last clicked object, found by its number:
+    ' here the section's first object is OBJETO 2, as object 1 was deleted.
+    <Fact>
+    Public Sub Diseno_OrdenDelUltimoObjetoPulsadoTrasBorrarOtro()
+        Using b As New Base
+            b.Db.EjecutarSql("DELETE FROM ZI_OBJETOS WHERE INFORME='CLI' AND SECCION=2 AND OBJETO=1")
+            Dim f As New FMain(b.Db, "CLI")
+            f.Show()
+            f.TSeccion.Text = "2"
+            GetType(FMain).GetField("_IndiceUltimoObjeto", bf).SetValue(f, 1)
+            Base.Cuando("XF_Inputbox", Sub(i)
+                                          Base.Controles(i).OfType(Of TextBox).First.Text = "7"
+                                          CType(i.AcceptButton, Button).PerformClick()
+                                      End Sub)
+            CType(GetType(FMain).GetProperty("SelCambiarOrdenMenuItem", bf).GetValue(f), ToolStripItem).PerformClick()
+            Assert.Equal("7|3", b.Db.DimeValorCampo("SELECT (SELECT ORDEN FROM ZI_OBJETOS WHERE INFORME='CLI' AND SECCION=2 AND OBJETO=2) || '|' || (SELECT ORDEN FROM ZI_OBJETOS WHERE INFORME='CLI' AND SECCION=2 AND OBJETO=3)"))
+            f.Close()
+        End Using
+    End Sub
+
     ' A section over two tables with aliases: the Campo tool lists the fields of both under their
     ' aliases, and the chosen one is placed as the section's query names it.
     <Fact>
