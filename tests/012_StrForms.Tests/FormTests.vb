@@ -214,4 +214,22 @@ Public Class FormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub UnFormularioIncrustado_TraeSusControlesConSusHijos()
+        Dim p As New Pesaje(_db)
+        Dim sub_ As New Pesaje(_db, "TARA", "TARAR")
+        Dim c = New StrForm(_db, Nothing, sub_.IdForm).Controles
+        c.ActualizarPropiedad(sub_.IdVentana, "Text", "Tara")
+        c.ActualizarPropiedad(sub_.IdVentana, "Width", "200")
+        c.ActualizarPropiedad(sub_.IdGrupo, "Name", "GTara")
+        c.ActualizarPropiedad(sub_.IdTara, "Name", "CTaraSub")
+        p.Agregar(p.IdVentana, "FORM", 7, "IdForm", sub_.IdForm.ToString)
+        Dim sf = StrForm.FormularioIniciar(_db, "PESAR", {"Nivel:1", Relleno}, True)
+        Dim w As Form = sf.z_FormGenerado
+        Assert.Same(w, Ctl(w, "GTara").Parent)
+        Assert.Equal("GTara", Ctl(w, "CTaraSub").Parent.Name)
+        Assert.Equal("Pesaje de lote", w.Text)
+        Assert.Equal(360, w.Width)
+    End Sub
+
 End Class

@@ -113,6 +113,19 @@ Public Class DocumentosTests
         Assert.Equal({"T F"}, Filas("SELECT RECIBIR, PAGADO FROM CARTERA"))
     End Sub
 
+    ' A generic supplier's data comes from the last document of the type being entered.
+    <Fact>
+    Public Sub ElProveedorGenericoSeRellenaDeSuUltimaOferta()
+        Ejecutar("INSERT INTO CABEOFEC (IDOFEC, FECHA, CODPRO, NOMPRO, NIFPRO, DTOPRO, DOCPAG) VALUES (1, '2024-02-01', '0', 'REFORMAS LOPEZ', 'B99887766', '41001', 'TRANSF')")
+        Opcion("OfertaMenuItem").PerformClick()
+        Escribir("TProveedor", "0")
+        Escribir("TGenericoCif", "B99887766")
+        Dim cif = C(Of Control)("TGenericoCif")
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cif, {EventArgs.Empty})
+        Assert.Equal("REFORMAS LOPEZ", C(Of Control)("TGenericoNombre").Text)
+        Assert.Equal("41001", C(Of Control)("TGenericoCodPostal").Text)
+    End Sub
+
     <Fact>
     Public Sub UnaLineaQueA3RechazaDejaElDocumento()
         Documento("101", "15/03/2024", "OL-2", "110", False)

@@ -112,6 +112,17 @@ Public Class GeneradorArchivosTests
         Assert.Equal({&HFF, &HFE}, File.ReadAllBytes(Path.Combine(_dir, archivo)).Take(2).Select(Function(b) CInt(b)))
     End Sub
 
+    ' Appending to a file named from a row field keeps what the file already had.
+    <Fact>
+    Public Sub AnexarAUnArchivoConNombreDeCampo()
+        Cab("ANEX", "fam_@C{FAMILIA}.txt", "ANEXAR", "1")
+        SeccLineas("ANEX", 1)
+        Obj("ANEX", 1, 1, "C", "CODIGO")
+        Assert.True(Ejecutar("ANEX", "FAMILIA='VE'"))
+        Assert.True(Ejecutar("ANEX", "FAMILIA='VE'"))
+        Assert.Equal("B333" & vbLf & "B333" & vbLf, Leer("fam_VE.txt"))
+    End Sub
+
     <Fact>
     Public Sub PlantillaSinFilas()
         Cab("VACIO", "vacio.txt")
@@ -123,7 +134,7 @@ Public Class GeneradorArchivosTests
         ' MIN_LINEAS pads with rowless lines: fields print empty (the first adds no separator), text prints
         _db.EjecutarSql("UPDATE ZE_EXPORT_SECC SET MIN_LINEAS='2'")
         Assert.True(Ejecutar("VACIO", "FAMILIA='XX'"))
-        Assert.Equal("X" & vbLf & "X" & vbLf, Leer("vacio.txt"))
+        Assert.Equal(";X" & vbLf & ";X" & vbLf, Leer("vacio.txt"))
         ' BORRAR_VACIO removes a file that came out empty
         _db.EjecutarSql("UPDATE ZE_EXPORT_SECC SET MIN_LINEAS=NULL")
         _db.EjecutarSql("UPDATE ZE_EXPORT_CAB SET BORRAR_VACIO='1'")

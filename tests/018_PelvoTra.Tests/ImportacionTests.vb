@@ -43,6 +43,17 @@ Public Class ImportacionTests
         Assert.Equal("F", Filas("SELECT PAGADO FROM CARTERA WHERE PROCEDEID=1").Rows(0)(0))
     End Sub
 
+    ' A row with no date goes into the document that is open.
+    <Fact>
+    Public Sub UnaFilaSinFechaSigueEnElDocumentoAbierto()
+        Dim fallos As Integer, sinProcesar As String = ""
+        Dim n = Importar({Cabecera, Fila("FC", "A11111111", "15/03/2024", "FH-118", "", "", "100", "HARINA", "10", "12", "0"),
+                          Fila("FC", "A11111111", "", "FH-118", "", "", "100", "ACEITE", "2", "30", "5")}, fallos, sinProcesar)
+        Assert.Equal(2, n)
+        Assert.Equal(0, fallos)
+        Assert.Equal({"1 HARINA", "1 ACEITE"}, Filas("SELECT IDFACC, CODART FROM LINEFACT ORDER BY IDLIN").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
+    End Sub
+
     <Fact>
     Public Sub ArticuloInexistente()
         Dim errores = CerrarErrores()
@@ -51,7 +62,7 @@ Public Class ImportacionTests
         Dim n = Importar({Cabecera, Fila("FC", "A11111111", "18/03/2024", "FH-130", "", "", "100", "HARINA", "5", "12", "0"), malo}, fallos, sinProcesar)
 
         Assert.Equal({"El artículo NOEXISTE no existe"}, errores)
-        Assert.Equal(2, n)
+        Assert.Equal(1, n)
         Assert.Equal(1, fallos)
         Assert.Equal(vbCrLf & malo, sinProcesar)
         Assert.Equal("62,4", Filas("SELECT TOTDOC FROM CABEFACC").Rows(0)(0).ToString)

@@ -126,6 +126,16 @@ Public Class SincroTests
     End Sub
 
     <Fact>
+    Public Sub UnObjetoDeVariosCamposLosCopiaTodos()
+        Plantilla()
+        _ori.EjecutarSql("UPDATE ZS_SINCRO_OBJ SET EXCLUIR_CAMPOS='NOMBRE,SALDO' WHERE OBJETO=1")
+        _ori.EjecutarSql("UPDATE ZS_SINCRO_OBJ SET CAMPO_ORIGEN='NOMBRE,SALDO', CAMPO_DESTINO='NOMBRE,SALDO' WHERE OBJETO=2")
+        Ejecutar()
+        Assert.Equal("Uno", Destino("C1")("NOMBRE"))
+        Assert.Equal(10.5D, CDec(Destino("C1")("SALDO")))
+    End Sub
+
+    <Fact>
     Public Sub SinTipoLineaSoloLaPrimeraFila()
         Plantilla()
         _ori.EjecutarSql("UPDATE ZS_SINCRO_SECC SET TIPO_DATOS=''")

@@ -41,6 +41,20 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub UnPanelDentroDeOtroRecibeSusControlesConLaFecha()
+        Dim db = NuevaDb("r_anidado")
+        Dim g = GadgetDefinido(db, "x")
+        db.EjecutarSql("INSERT INTO ZG_CONTROL (CODIGO,CONTROL,TIPO,PADRE,ANCHO,ALTO,TEXTO,DOCK,ANCHOR) VALUES ('P',2,'PANEL',0,200,100,NULL,'NO','T,L')")
+        db.EjecutarSql("INSERT INTO ZG_CONTROL (CODIGO,CONTROL,TIPO,PADRE,ANCHO,ALTO,TEXTO,DOCK,ANCHOR) VALUES ('P',3,'PANEL',2,150,80,NULL,'NO','T,L')")
+        db.EjecutarSql("INSERT INTO ZG_CONTROL (CODIGO,CONTROL,TIPO,PADRE,ANCHO,ALTO,TEXTO,DOCK,ANCHOR) VALUES ('P',4,'ETIQUETA',3,80,20,'##FECHA:yyyy##','NO','T,L')")
+        Assert.True(g.AplicarPropiedadesFormulario())
+        g.ActualizarControles()
+        Dim l = g.Pantalla.Controls("2").Controls("3").Controls("4")
+        g.Calcular(g.Pantalla)
+        Assert.Equal(Now.Year.ToString, l.Text)
+    End Sub
+
+    <Fact>
     Public Sub LosParametrosYLaFechaSeReemplazanEnCadaCiclo()
         Dim db = NuevaDb("r_variables")
         db.EjecutarSql("INSERT INTO ZG_FORMULARIO (CODIGO,NOMBRE,TITULO,ANCHO,ALTO,OPACIDAD) VALUES ('P','Panel','Ciclo @@CICLO@@ ##FECHA:yyyy##',300,200,100)")

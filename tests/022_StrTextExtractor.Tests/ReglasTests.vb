@@ -67,10 +67,13 @@ Public Class ReglasTests
         B.Campo("FACT", "PEDIDO", "", "", "Pedido:\s*(\S+)", multilinea:=True, alternativo:="NUMERO")
         B.Campo("FACT", "A", "", "", "no existe", alternativo:="B")
         B.Campo("FACT", "B", "", "", "tampoco", alternativo:="A")
+        B.Campo("FACT", "C", "", "", "ni esto", alternativo:="A")
         Dim ruta = B.Factura("f.pdf", "F-9")
 
         Assert.Equal("F-9", B.Te.EvaluarCampo_P("FACT", "PEDIDO", ruta, 0))
         Assert.Contains("bucle", Assert.ThrowsAny(Of Exception)(Function() B.Te.EvaluarCampo_P("FACT", "A", ruta, 0)).Message)
+        ' A loop that the first field only leads into is caught too.
+        Assert.Contains("bucle", Assert.ThrowsAny(Of Exception)(Function() B.Te.EvaluarCampo_P("FACT", "C", ruta, 0)).Message)
     End Sub
 
     <Fact>
