@@ -20,6 +20,17 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub InformeQueNoSeGenera_NoEnviaElArchivoQueHabia()
+        Using b As New Base
+            Dim id = b.Trabajo("Informe", "EXCEL:NO_EXISTE")
+            File.WriteAllText(Base.Documentos & "/Factura_F-001.pdf", "viejo")
+            Assert.False(b.Manager.Mails.Ejecutar(id))
+            Assert.Empty(Base.Mensajes())
+            Assert.Equal("PENDIENTE", b.Estado("F-001"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SinFilas_ReprogramaSinMoverLaUltimaOk()
         Using b As New Base
             Dim id = b.Trabajo("SelectSql", "SELECT COD_FACTURA FROM Empresa1..TB_CABFACT WHERE Estado = 'ANULADA'", "PROG_MinutosIntervalo", 1440)
