@@ -61,6 +61,15 @@ Public Class ReglasTests
             a.ParametrosRama.Nuevo({"IdRama", "Tipo", "Orden"}, {idR, "System.String", 1})
             Dim idRol = CInt(b.Valor("SELECT IdRol FROM S_RamasRol WHERE IdRama = " & idR))
 
+            ' A parameter whose children have children of their own goes with all of them.
+            Dim q = CInt(a.ParametrosFormulario.Nuevo({"IdFormulario", "Tipo", "Orden"}, {idF, "StrAuth.__Auth", 2}))
+            For orden = 1 To 2
+                Dim h = CInt(a.ParametrosFormulario.Nuevo({"IdFormulario", "IdPadre", "Tipo", "Orden"}, {idF, q, "SW.__Config", orden}))
+                a.ParametrosFormulario.Nuevo({"IdFormulario", "IdPadre", "Tipo", "Orden"}, {idF, h, "System.String", 1})
+            Next
+            Assert.True(a.ParametrosFormulario.Borrar(q))
+            Assert.Equal("2", b.Valor("SELECT COUNT(*) FROM S_ParametrosFormulario"))
+
             Assert.True(a.Formularios.BorrarWin(idF, False))
             Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM S_ParametrosFormulario"))
             Assert.True(a.Ramas.BorrarWin(idR, False))

@@ -42,6 +42,13 @@ Public Class TrabajosTests
             End Using
             Assert.NotEqual("", s.Propiedades.ValorCampo_s("P1,LTemp,Text", "Ultimo_Ok", False))
             Assert.Equal("", s.Propiedades.ValorCampo_s("P1,LTemp,Text", "Ultimo_Ko", False))
+            ' A text reply with an apostrophe is shown as the device gave it.
+            agente.Fijar(OidTemp & "=Muelle d'Alba")
+            Using f As New Form, d As New Dialogos
+                s.Controles.CargarControles(f, "P1", "")
+                Assert.Equal(1, s.Propiedades.CargarSensores(f, "P1"))
+                Assert.Equal("Temperatura: Muelle d'Alba (1)", Ctl(f, "LTemp").Text)
+            End Using
         Finally
             agente.Parar()
         End Try
@@ -71,6 +78,14 @@ Public Class TrabajosTests
         Assert.Null(s.DbCnx)
         Assert.Null(s.Dispositivos)
         Assert.Throws(Of NullReferenceException)(Function() s.db)
+    End Sub
+
+    <Fact>
+    Public Sub UnaPasswordConPuntoYComaSeUsaEntera()
+        Dim archivo = NuevoArchivo()
+        Assert.NotNull(Abrir(archivo, "uno;dos=tres").DbCnx)
+        Assert.Null(Abrir(archivo, "uno").DbCnx)
+        Assert.NotNull(Abrir(archivo, "uno;dos=tres").DbCnx)
     End Sub
 
 End Class
