@@ -119,6 +119,34 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    ' A weighing of 10 packages (exit gross 500, exit tare 20) split as the deposit asks it: 150 kg
+    ' net, a tare of 5 and 3 packages leave as a new weighing, which takes the 3/10 share of the
+    ' exit weights while the rest stays on the original.
+    <Fact>
+    Public Sub DividirPesada_RepartePesosDeSalidaPorBultos()
+        Using b As New Base027
+            Dim id = Doc.Depo.GrabarElemDeposito("DE-W88", Today, "A1", "Jamón", 20, 520, 10, "U1", Bruto_S:=500, Tara_S:=20)
+            ' The net and the tare that leave, each accepted in its own input box.
+            Dim respuestas As New Queue(Of String)({"150", "5"})
+            Dim responder As Action(Of Form) = Sub(w)
+                                                   CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = respuestas.Dequeue
+                                                   If respuestas.Count > 0 Then b.Dialogos.Acciones("XF_Inputbox") = responder
+                                                   If w.AcceptButton IsNot Nothing Then w.AcceptButton.PerformClick() Else w.DialogResult = DialogResult.OK
+                                               End Sub
+            b.Dialogos.Acciones("XF_Inputbox") = responder
+            ' The packages that leave, in VB's InputBox.
+            b.Dialogos.Acciones("Form") = Sub(w)
+                                              CerradorDialogos.Todos(w).OfType(Of TextBox).First.Text = "3"
+                                              CerradorDialogos.Todos(w).OfType(Of Button).First(Function(x) x.Text = "OK").PerformClick()
+                                          End Sub
+            Dim nuevo = Doc.Depo.PreguntarDividirPesadaDepo(id)
+            Assert.True(nuevo <> "", String.Join(" / ", b.Dialogos.Vistos))
+            Dim salida = Function(e As String) b.Valor("SELECT CAST(ROUND(BRUTO_S) AS INTEGER) || '|' || CAST(ROUND(TARA_S) AS INTEGER) FROM TB_DEPO_ELEM WHERE ID='" & e & "'")
+            Assert.Equal("150|6", salida(nuevo))
+            Assert.Equal("350|14", salida(id))
+        End Using
+    End Sub
+
     ' The masters the jobs name, as Mantenimiento leaves them: two articles, customer type CLI and
     ' customers C1-C4 with their centre 1.
     Private Shared Sub Maestros(b As Base027)

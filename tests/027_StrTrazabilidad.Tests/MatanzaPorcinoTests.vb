@@ -157,6 +157,43 @@ Public Class MatanzaPorcinoTests
         End Using
     End Sub
 
+    ' Matanza › Porcino › Liquidaciones, Borrar of a settlement whose slaughter type keeps its
+    ' carcasses in a table of its own: the settlement goes, and those carcasses lose its code.
+    <Fact>
+    Public Sub Liquidaciones_BorrarLiberaLasCanalesDeLaTablaDeSuTipo()
+        Using b As New Base027
+            Try
+                b.Sql("DROP TABLE IF EXISTS MAT_W88")
+                b.Sql("CREATE TABLE MAT_W88 (ID varchar(20), COD_LIQ varchar(20))")
+                b.Sql("INSERT INTO MAT_W88 (ID, COD_LIQ) VALUES ('W8801', 'LQ88')")
+                b.Sql("DELETE FROM Mat_Tipos WHERE Tipo='PW88'")
+                b.Sql("INSERT INTO Mat_Tipos (Tipo, Nombre, Tabla) VALUES ('PW88', 'Porcino W88', 'MAT_W88')")
+                b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='GP88'")
+                b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('GP88', 'Granja GP88', 'A')")
+                b.Sql("DELETE FROM TB_CABLIQ WHERE COD_LIQ='LQ88'")
+                b.Sql("INSERT INTO TB_CABLIQ (COD_LIQ, COD_TERCERO, PARTIDA, FECHA_COMPRA, TipoMat) VALUES ('LQ88', 'GP88', 'LP88', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & ", 'PW88')")
+                Dim m = Principal(b)
+                Base027.Clic(Base027.Ctl(m, "MatPLiquidacionesMenuItem"))
+                Dim l = Base027.Abierto("FLiquidaciones")
+                DirectCast(Base027.Ctl(l, "TId"), Control).Text = "LQ88"
+                Base027.Clic(Base027.Ctl(l, "TSB_RehacerLista"))
+                Dim lv = DirectCast(Base027.Ctl(l, "LV"), ListView)
+                lv.Items(0).Selected = True
+                lv.Items(0).Focused = True
+                b.Dialogos.Respuesta = DialogResult.Yes
+                Base027.Clic(Base027.Ctl(l, "TSB_Borrar"))
+                Assert.True("0" = b.Valor("SELECT COUNT(*) FROM TB_CABLIQ WHERE COD_LIQ='LQ88'"), String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal("-", b.Valor("SELECT COALESCE(COD_LIQ, '-') FROM MAT_W88 WHERE ID='W8801'"))
+                l.Close()
+            Finally
+                b.Sql("DELETE FROM Mat_Tipos WHERE Tipo='PW88'")
+                StrTrazabilidad.ModGlobal._Sesion.Matanza.Tipos.BorrarCaches()
+                b.Sql("DROP TABLE IF EXISTS MAT_W88")
+                b.ST.Modulos.CambiarActivacion("Matanza_Porcino", False, "CLAVE_ACTIVACION")
+            End Try
+        End Using
+    End Sub
+
     ' Supplier GP71, article CER01 and label PG71, the day's planned lot LP71 of 3 on line 1, and
     ' the configuration's parameters given as name=value.
     Private Shared Sub Linea(b As Base027, ParamArray parametros() As String)
