@@ -68,6 +68,31 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub Esquema_TablaConEspacioDaLasPropiedadesDeSusCamposYNoLasRepite()
+        Dim db = DbArticulos()
+        db.EjecutarSql("CREATE TABLE ""MIS NOTAS"" (Nota varchar(20))")
+        Using f = Principal(db), r As New Respuestas
+            Dim campo As New List(Of String), tabla As New List(Of String)
+            Cuando("FSchema", Sub(s)
+                                  Dim tv = CType(Ctl(s, "TV"), TreeView)
+                                  Dim nodo = tv.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "MIS NOTAS")
+                                  nodo.Expand()
+                                  tv.SelectedNode = nodo.Nodes(0)
+                                  campo.AddRange(CType(Ctl(s, "L1"), ListBox).Items.Cast(Of String))
+                                  tv.SelectedNode = nodo
+                                  Boton(s, "TSB_Propiedades").PerformClick()
+                                  Boton(s, "TSB_Propiedades").PerformClick()
+                                  tabla.AddRange(CType(Ctl(s, "L1"), ListBox).Items.Cast(Of String))
+                                  s.Close()
+                              End Sub)
+            Menu(f, "Visualizar estructura de la BBDD").PerformClick()
+            Assert.Empty(r.Vistos)
+            Assert.Contains("NombreCampo=Nota", campo)
+            Assert.Single(tabla, "NUMERO_CAMPOS=1")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Copiar_RevisaTablasYCamposYSinCamposDestinoUsaLosMismosNombres()
         Dim db = DbArticulos()
         Using f = Principal(db), r As New Respuestas

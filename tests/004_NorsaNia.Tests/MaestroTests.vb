@@ -82,6 +82,31 @@ Public Class MaestroTests
     End Sub
 
     <Fact>
+    Public Sub LaCondicionDeFilaLimitaLasListasPeroNoElNuevoCodigo()
+        Using b As New Base
+            Dim m = b.Clientes
+            m.Nuevo({"Codigo", "Nombre"}, {"A001", "Uno"})
+            m.Nuevo({"Codigo", "Nombre"}, {"A002", "Dos"})
+            m.RlsCondicion = "Codigo='A001'"
+            Assert.Equal(1, m.DataTable_CodigoNombre("").Rows.Count)
+            Assert.Equal(1, m.DataTable("Codigo,Nombre", "", "", False, True).Rows.Count)
+            Assert.Equal("A003", m.NuevoCodigo())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaCondicionDeUnCodigoDeDosCamposTomaElValorDeCadaCampo()
+        Using b As New Base
+            b.Sql("CREATE TABLE T_Lineas (Pedido VARCHAR(10), Linea VARCHAR(10), Orden INT)")
+            Dim m As New __Maestro(b.Cnx, "Lineas", __Maestro.Crear_DD("T_Lineas", "L", "", "Pedido,Linea", "", "", "", "", "", "", "", "", False, 0))
+            Dim campos = {"Pedido", "Linea", "Orden"}
+            Dim valores As Object() = {"P1", "b", 2}
+            Assert.Equal("Pedido='P1' AND Linea='b'", m.DimeCondicion(campos, valores, ""))
+            Assert.Equal({"Orden"}, campos)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OrdenDentroDelGrupo()
         Using b As New Base
             b.Sql("CREATE TABLE T_Lineas (Pedido VARCHAR(10), Linea VARCHAR(10), Orden INT)")

@@ -57,6 +57,39 @@ Public Class FirmaPdfTests
         Return Encoding.ASCII.GetBytes(sb.ToString)
     End Function
 
+    ''' <summary>A PDF whose pages are 842 high and as wide as given, one page for each width.</summary>
+    Private Shared Function PdfDePaginas(ParamArray anchos As Integer()) As Byte()
+        Dim kids = String.Join(" ", anchos.Select(Function(a, i) (i + 3) & " 0 R"))
+        Dim objetos = {"<< /Type /Catalog /Pages 2 0 R >>", "<< /Type /Pages /Kids [" & kids & "] /Count " & anchos.Length & " >>"}.
+            Concat(anchos.Select(Function(a) "<< /Type /Page /Parent 2 0 R /MediaBox [0 0 " & a & " 842] >>")).ToArray
+        Dim sb As New StringBuilder("%PDF-1.4" & vbLf)
+        Dim pos As New List(Of Integer)
+        For i As Integer = 0 To objetos.Length - 1
+            pos.Add(sb.Length)
+            sb.Append((i + 1) & " 0 obj" & vbLf & objetos(i) & vbLf & "endobj" & vbLf)
+        Next
+        Dim xref = sb.Length
+        sb.Append("xref" & vbLf & "0 " & (objetos.Length + 1) & vbLf & "0000000000 65535 f " & vbLf)
+        For Each p In pos
+            sb.Append(p.ToString("0000000000") & " 00000 n " & vbLf)
+        Next
+        sb.Append("trailer" & vbLf & "<< /Size " & (objetos.Length + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
+        Return Encoding.ASCII.GetBytes(sb.ToString)
+    End Function
+
+    <Fact>
+    Public Sub InsertarPagina_LaNuevaVaDetrasDeLaIndicadaYElArchivoQuedaCerrado()
+        Dim archivo = Path.Combine(Path.GetTempPath, "swpdf" & Guid.NewGuid.ToString("N") & ".pdf")
+        File.WriteAllBytes(archivo, PdfDePaginas(100, 200, 300, 400, 500))
+        Dim pdf As New SW.__PdfProcessor(archivo)
+        Assert.True(pdf.InsertarPagina(2))
+        Assert.Equal({100.0, 200.0, 300.0, 300.0, 400.0, 500.0}, pdf.Processor.Document.Pages.Select(Function(pg) pg.CropBox.Width).ToArray)
+        pdf.Cerrar()
+        ' Loaded by the call itself, the file is closed again even when the page does not exist.
+        Assert.ThrowsAny(Of Exception)(Function() pdf.GirarPagina(9))
+        Assert.False(pdf.Conectado)
+    End Sub
+
     <Fact>
     Public Sub LaFirmaCubreElArchivoYSeVerificaConElCertificado()
         Dim carpeta = Path.Combine(Path.GetTempPath, "swpdf" & Guid.NewGuid.ToString("N"))
