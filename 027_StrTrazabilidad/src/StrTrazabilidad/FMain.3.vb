@@ -289,7 +289,7 @@ Partial Public Class FMain
             ' With MatP_Reiniciar on, the summary opens in a new process of this same executable
             ' rather than in this window. The process gets the current user, the workstation and
             ' an INICIAR target. Shell returns without waiting, and this window stays open.
-            Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:RESUMEN")
+            Shell(Chr(34) & My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe" & Chr(34) & " USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:RESUMEN")
         Else
             ClMatanzaPorcino.MostrarResumen(Me)
         End If
@@ -399,7 +399,7 @@ Partial Public Class FMain
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles MatPLiquidacionesMenuItem.Click, ToolStripButton3.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' Same relaunch rule as the pork summary, only with the LIQUIDACIONES target.
-            Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:LIQUIDACIONES")
+            Shell(Chr(34) & My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe" & Chr(34) & " USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:LIQUIDACIONES")
         Else
             ClMatanzaPorcino.Liquidaciones.PantallaLista(Me)
         End If
@@ -421,7 +421,7 @@ Partial Public Class FMain
     Private Sub TSB_PreciosPrimera_Click(sender As Object, e As EventArgs) Handles TSB_PreciosPrimera.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' Same relaunch rule, with the PRECIOS_PRIMERA target.
-            Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:PRECIOS_PRIMERA")
+            Shell(Chr(34) & My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe" & Chr(34) & " USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:PRECIOS_PRIMERA")
         Else
             ClMatanzaPorcino.Liquidaciones.PantallaPreciosPrimera(Me)
         End If
@@ -473,7 +473,7 @@ Partial Public Class FMain
     Private Sub TSB_Planificacion_Click(sender As Object, e As EventArgs) Handles MatPPlanificacionMenuItem.Click, TSB_Planificacion.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' Same relaunch rule, with the PLANIFICACION target.
-            Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:PLANIFICACION")
+            Shell(Chr(34) & My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe" & Chr(34) & " USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:PLANIFICACION")
         Else
             ClMatanzaPorcino.MostrarPantallaPlanificacion(Me)
         End If
@@ -503,7 +503,7 @@ Partial Public Class FMain
     Private Sub TsbMatanzaPorcinoPartidas_Click(sender As Object, e As EventArgs) Handles MatPPartidasMenuItem.Click, TsbMatanzaPorcinoPartidas.Click
         If _ST.Core.ParametroConfiguracion("MatP_Reiniciar").A_Boolean Then
             ' Same relaunch rule, with the PARTIDAS target.
-            Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:PARTIDAS")
+            Shell(Chr(34) & My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe" & Chr(34) & " USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:PARTIDAS")
         Else
             ClMatanzaPorcino.PantallaPartidas(Me)
         End If

@@ -135,7 +135,7 @@ Partial Public Class FMain
             ' executable. That instance gets the user, the station and an INICIAR command on its
             ' command line. Shell returns at once without waiting, so this window stays usable.
             ' Otherwise the screen opens inside this process.
-            Shell(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:CLASIFICACION")
+            Shell(Chr(34) & My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe" & Chr(34) & " USUARIO:" & _ST.Usuario & " PUESTO:" & _ST.Core.Puesto & " INICIAR:MATANZA:PORCINO:CLASIFICACION")
         Else
             ClMatanzaPorcino.MostrarPantallaClasificacion()
         End If
