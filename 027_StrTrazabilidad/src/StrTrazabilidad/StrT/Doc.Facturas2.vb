@@ -85,6 +85,7 @@ Partial Public Class Doc
 
                 Catch ex As Exception
                     SW.Util.MostrarError(ex)
+                    Throw
                 End Try
 
             End Function
@@ -147,6 +148,7 @@ Partial Public Class Doc
 
                 Catch ex As Exception
                     SW.Util.MostrarError(ex)
+                    Throw
                 End Try
 
             End Function
