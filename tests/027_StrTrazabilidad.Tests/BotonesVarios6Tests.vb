@@ -150,4 +150,20 @@ Public Class BotonesVarios6Tests
         End Using
     End Sub
 
+    ' The profiles still to sign an order's invoice are kept when its pending signatures are worked
+    ' out again.
+    <Fact>
+    Public Sub Compras_FirmasPendientesConservaLasDeFactura()
+        Using b As New Base027
+            Dim cab = StrTrazabilidad.StrT.Doc.AlbC.Tabla("C")
+            b.Sql("DELETE FROM " & cab & " WHERE COD_PEDIDO='FP7-1'")
+            b.Sql("INSERT INTO " & cab & " (COD_PEDIDO, SERIE, NUMERO, EMPRESA, DELEGACION, EJERCICIO, COD_TERCERO, FECHA_PEDIDO, TIPO, FIRMAS_PTES_APR, FIRMAS_PTES_FRA) " &
+                  "VALUES ('FP7-1', 'PA', 7, 'EMP1', '" & b.ST.Core.Sistema.Empresa.Delegacion & "', '" & Today.Year & "', 'FP7P', '" & Format(Today, "yyyy-MM-dd") & "', 'D', 'ADMIN', 'JEFE')")
+            StrTrazabilidad.StrT.Utilidades.Firma.FirmasPendientes(StrTrazabilidad.StrT.Utilidades.Firma.TiposDoc.PedC, "FP7-1")
+            Dim firmas = b.Valor("SELECT IFNULL(FIRMAS_PTES_APR,'') || '|' || IFNULL(FIRMAS_PTES_FRA,'') FROM " & cab & " WHERE COD_PEDIDO='FP7-1'")
+            b.Sql("DELETE FROM " & cab & " WHERE COD_PEDIDO='FP7-1'")
+            Assert.Equal("ADMIN|JEFE", firmas)
+        End Using
+    End Sub
+
 End Class

@@ -97,6 +97,29 @@ Public Class EnlacesAlbaranesTests
         End Using
     End Sub
 
+    ' The note's line weighing 0.5 kg, with no breakdown: the flat file's quantity record
+    ' carries that weight.
+    <Fact>
+    Public Sub Ventas_DesadvPlano_LineaDeMedioKilo()
+        Using b As New Base027
+            Dim cod As String = ""
+            Dim l = ListaConAlbaran(b, cod)
+            b.Sql("UPDATE " & b.ST.Core.Empresa.Docs.TablaAlbVLin & " SET KG_REAL=0.5, TIPO_PRECIO=0 WHERE COD_PEDIDO='" & cod & "'")
+            Dim archivo = Path.Combine(Path.GetTempPath(), "i32alb-desadv-medio.asc")
+            File.Delete(archivo)
+            Parametros(b, {"EdiDesadvArchivo", archivo})
+            Try
+                Base027.Clic(Base027.Ctl(l, "ActualEdiGenerardesadvMenuItem"))
+                Dim s = If(File.Exists(archivo), File.ReadAllLines(archivo), {})
+                Dim cantidades = s.Where(Function(x) x.StartsWith("4")).ToArray
+                Assert.True(cantidades.Length = 1 AndAlso cantidades(0).Substring(77, 15).Trim = "0.5", String.Join(vbLf, s) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                Parametros(b, {"EdiDesadvArchivo", Nothing})
+                File.Delete(archivo)
+            End Try
+        End Using
+    End Sub
+
     ' The list Actual › Edi shows for the note (FGridLista), as "title cod|rows|first cell of
     ' the column given".
     Private Shared Function Listado(l As Form, item As String, columna As String) As String

@@ -69,6 +69,42 @@ Public Class EnlacesFacturasTests
         End Using
     End Sub
 
+    ' An invoice whose base goes to two sales accounts, the second one with 0.50: each account
+    ' gets its own base in the posted entry.
+    <Fact>
+    Public Sub Contabilizar_CadaCuentaDeVentasLlevaSuBase()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = ListaFacturas(b, "CCDOS", Nothing, fra)
+            b.Sql("UPDATE TB_CENTROS SET NUM_CUENTA='43000002' WHERE COD_TERCERO='CCDOS'")
+            b.Sql("UPDATE ARTICULOS SET CUENTA_VENTAS='70000001' WHERE COD_ARTICULO='AFAC'")
+            b.Sql("UPDATE D_Tipos_Iva SET CTA_IVA_VNAC='47700021' WHERE TipIva='G'")
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='ContabCuentaVentas'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('ContabCuentaVentas', '70000000', '*', '*', '*')")
+            Dim archivo = IO.Path.Combine(IO.Path.GetTempPath, "CONTABIF-" & Guid.NewGuid.ToString("N") & ".TXT")
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "PasarDefinitivaMenuItem"))
+            ' Once definitive, 0.50 of the article line's base moves to a line of its own on account
+            ' 70500000.
+            Dim base = Double.Parse(b.Valor("SELECT BASE_EUR FROM TB_LINFACT WHERE COD_FACTURA='" & fra & "' AND CODIGO='AFAC'"), Globalization.CultureInfo.InvariantCulture)
+            b.Sql("UPDATE TB_LINFACT SET BASE_EUR=BASE_EUR-0.5 WHERE COD_FACTURA='" & fra & "' AND CODIGO='AFAC'")
+            b.Sql("INSERT INTO TB_LINFACT (COD_FACTURA, NUM_LINEA, CODIGO, CUENTA_CONT, BASE_EUR, CodIva) VALUES ('" & fra & "', 99, 'ALB', '70500000', 0.5, 'G')")
+            Responder(b, "1", "7")
+            Guardar(b, archivo)
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "ContabilizarMenuItem"))
+            Base027.Pausa()
+            Assert.Equal("True", b.Valor("SELECT CH_CONTA FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Dim lineas = IO.File.ReadAllLines(archivo)
+            Dim importe = Function(cuenta As String) lineas.Single(Function(x) x.Substring(14, 12).Trim = cuenta)
+            Assert.Contains(" " & (base - 0.5).ToString("0.00", Globalization.CultureInfo.InvariantCulture), importe("70000001"))
+            Assert.Contains(" 0.50", importe("70500000"))
+            Assert.DoesNotContain(lineas, Function(x) x.Substring(14, 12).Trim = "70000000")
+            IO.File.Delete(archivo)
+        End Using
+    End Sub
+
     ' Mover a otras tablas: to a second company (Empresa2, made from the shipped scripts) the invoice
     ' goes with its lines and leaves this one.
     <Fact>
