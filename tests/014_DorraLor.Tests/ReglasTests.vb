@@ -149,4 +149,44 @@ Public Class ReglasTests
         Assert.False(ClXtraEditors.DimeValoresTag("", 0, campo))
     End Sub
 
+    <Fact>
+    Public Sub UnComentarioDeLineaNoAnulaLasLineasSiguientes()
+        Dim db = NuevaDb("r_comentario")
+        Dim q As New XF_SqlQuery(db)
+        Mostrar(q)
+        Ctl(q, "TSql").Text = "DELETE FROM T_Prueba -- solo los caros" & vbCrLf & "WHERE Importe>20"
+        Using c As New CerradorDialogos With {.Respuesta = DialogResult.Yes}
+            CType(Ctl(q, "BEjecutar"), Button).PerformClick()
+            Pausa(300)
+        End Using
+        Assert.Equal(4, db.A_Integer(db.DimeValorCampo("SELECT COUNT(*) FROM T_Prueba")))
+        q.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RellenarDeNuevoUnaFichaConPanelesNoDejaCambiosPendientes()
+        Dim db = NuevaDb("r_ficha")
+        Dim dr = db.DimeDataRow("SELECT * FROM T_Prueba WHERE Codigo='A1'")
+        Dim f As New Form
+        Dim panel As New Panel
+        panel.Controls.Add(New TextBox With {.Tag = "T_Prueba.Nombre"})
+        f.Controls.Add(panel)
+        Dim codigo As New TextBox With {.Tag = "T_Prueba.Codigo"}
+        f.Controls.Add(codigo)
+        Dim datos As New __XtraForm.__Datos(f, "T_Prueba", dr)
+        Assert.Equal("A1", codigo.Text)
+        dr("Codigo") = "A9"
+        Assert.True(datos.Rellenar(f))
+        Assert.Equal("A9", codigo.Text)
+        Assert.Equal("", datos.AsignarValores(f, "T_Prueba", db))
+    End Sub
+
+    <Fact>
+    Public Sub UnaNotaGuardadaConSaltosDeLineaSeMuestraTalCual()
+        Dim editor = ClXtraEditors.TiposEditor.DX_MemoEdit
+        Dim nota = "Primera" & vbCrLf & "Segunda"
+        Dim c = ClXtraEditors.GeneraControl(editor, ClXtraEditors.TiposDatos.Memo, 200, "Nota", "Prueba", "Nota", nota, "", False, "", True, "")
+        Assert.Equal(nota, c.Text)
+    End Sub
+
 End Class
