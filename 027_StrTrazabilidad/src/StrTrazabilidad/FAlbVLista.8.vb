@@ -70,8 +70,10 @@ Partial Public Class FAlbVLista
             Dim sSql As String
             sSql = "SELECT C.COD_CENTRO,C.SIGES_CDNUMERO,C.FECHA_ENTREGA,C.TIPO,L.COD_ARTICULO,L.UD_REAL,L.KG_REAL,L.PRECIO,L.IMPORTE "
             sSql &= " FROM " & ModGlobal._ST.Core.Empresa.Docs.TablaAlbVCab & " AS C," & ModGlobal._ST.Core.Empresa.Docs.TablaAlbVLin & " AS L "
-            sSql &= " WHERE C.COD_PEDIDO=L.COD_PEDIDO AND " & DimeFiltro("C", "L")
-            sSql &= "ORDER BY C.SIGES_CDNUMERO"
+            Dim Filtro As String = DimeFiltro("C", "L")
+            sSql &= " WHERE C.COD_PEDIDO=L.COD_PEDIDO "
+            If Filtro <> "" Then sSql &= " AND " & Filtro
+            sSql &= " ORDER BY C.SIGES_CDNUMERO"
             Dim t As DataTable = _Sesion.Db.DataTable(sSql, Nothing, "Table", False)
             ' With no rows, the method exits silently and no file is created at the chosen path.
             If t Is Nothing OrElse t.Rows.Count = 0 Then Exit Sub
@@ -317,7 +319,9 @@ Partial Public Class FAlbVLista
             Dim s As String
             s = "SELECT DISTINCT C.AGENTE FROM " & ModGlobal._ST.Core.Empresa.Docs.TablaAlbVCab & " C"
             If CoFiltroTerceros.Text <> "" Then s &= " JOIN " & ModGlobal._ST.Core.Empresa.TablaTerceros & " T ON T.COD_TERCERO=C.COD_TERCERO"
-            s &= " WHERE " & DimeFiltro("C", "L") & " ORDER BY C.Agente"
+            Dim Filtro As String = DimeFiltro("C", "L")
+            If Filtro <> "" Then s &= " WHERE " & Filtro
+            s &= " ORDER BY C.Agente"
             Dim oT As DataTable = _Sesion.Db.DataTable(s, Nothing, "Table", False)
             If oT Is Nothing OrElse oT.Rows.Count = 0 Then Exit Sub
             Dim oRow As DataRow
