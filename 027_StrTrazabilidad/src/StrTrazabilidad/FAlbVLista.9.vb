@@ -151,6 +151,10 @@ Partial Public Class FAlbVLista
                                                       cod_cliente = terc_int
                                                 End If
                                                 cod_cliente = InputBox("Código del cliente final", , cod_cliente)
+                                                If (cod_cliente = "") Then
+                                                      Windows.Forms.Cursor.Current = Cursors.Default
+                                                      Return
+                                                End If
                                                 cliente_heredado = True
                                           Else
                                                 Windows.Forms.Cursor.Current = Cursors.Default
@@ -318,8 +322,9 @@ Partial Public Class FAlbVLista
                                         0, 0, 0,
                                         "AGRUP", longDescrip_DatoOK, "", False, n_linea, estadoLin, "")) = 0 Then
 
-                                          ' When a line fails to save, the header of the new order
-                                          ' is removed before returning.
+                                          ' When a line fails to save, the lines and header of the new
+                                          ' order are removed before returning.
+                                          _Sesion.Db.EjecutarSql("DELETE FROM " & _ST.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(cod_pedido1), False)
                                           _Sesion.Db.EjecutarSql("DELETE FROM " & _ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(cod_pedido1), False)
                                           MsgBox("Error al grabar línea")
                                           Return
@@ -381,7 +386,7 @@ Partial Public Class FAlbVLista
                   sql = sql & " FROM " & _ST.Core.Empresa.Docs.TablaAlbVLin & " L LEFT JOIN TB_DESCRIP_ARTICULOS A"
                   sql = sql & " ON A.COD_ARTICULO=L.COD_ARTICULO AND A.COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(cod_cliente)
                   sql = sql & " WHERE L.COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(ped2)
-                  sql = sql & " ORDER BY A.ORDEN_AGRUPACION,L.SIGES_NMLINEA"
+                  sql = sql & " ORDER BY COALESCE(A.ORDEN_AGRUPACION,L.SIGES_NMLINEA),L.SIGES_NMLINEA"
 
                   Dim dtL As DataTable = _Sesion.Db.DataTable(sql, Nothing, "Table", False)
                   If (dtL Is Nothing) OrElse (dtL.Rows.Count = 0) Then
