@@ -47,9 +47,11 @@ Public Class FAlbVPaletsGenerar
             TPedidos.Text = TPedidos.Text.Replace(" ", "")
             TPedidos.Text = TPedidos.Text.Replace(",", ";")
             TPedidos.Text = TPedidos.Text.Replace(vbTab, ";")
-            ' This Replace runs only once. The loop below strips separators left at either end, so
-            ' Split yields no empty codes there.
-            TPedidos.Text = TPedidos.Text.Replace(";;", ";")
+            ' Repeated separators are collapsed to one. The loop below strips separators left at
+            ' either end, so Split yields no empty codes there.
+            Do While TPedidos.Text.Contains(";;")
+                TPedidos.Text = TPedidos.Text.Replace(";;", ";")
+            Loop
 
             Do While TPedidos.Text <> ""
                 If TPedidos.Text.Substring(0, 1) = ";" Then
@@ -377,7 +379,7 @@ Public Class FAlbVPaletsGenerar
                     Return False
                 End If
                 NPalets += 1
-                HuecosPalet(i) = HuecosDisponiblesTotal
+                HuecosPalet(i) = If(NPaletsPrev = 1, Math.Max(HuecosDisponiblesTotal, CInt(UdsTotales)), HuecosDisponiblesTotal)
             Next
 
 
@@ -423,7 +425,10 @@ Public Class FAlbVPaletsGenerar
                         End If
                     End If
                 Next
-                If POrdenPrioridad < 0 Then Exit Do
+                If POrdenPrioridad < 0 Then
+                    NProductos = 0
+                    Exit Do
+                End If
 
                 Dim AsignadoAEsteProducto As Boolean = False
                 ' Veo si hay algun palet que tenga huecos justos
