@@ -58,7 +58,7 @@ Partial Public Class FAlmacen
             End If
 
             If ChUbica.Checked Then
-                If IsDate(TFechaCalculo.Text) Then
+                If IsDate(TFechaCalculo.Text) And Not EsPT Then
                     Campo = ",COALESCE(M.Ubica,E.COD_UBICACION)"
                 Else
                     Campo = ",E.COD_UBICACION"
@@ -385,13 +385,13 @@ Partial Public Class FAlmacen
             ' peso"), and those with 1 take the box count ("por ud"). Other price types are left
             ' alone. Each update reports its own row count.
             s = "UPDATE ELEM_RECEPCION SET Cantidad=E.PESO_BRUTO-E.TARA "
-            s = s & " FROM ELEM_RECEPCION E,ARTICULOS A WHERE E.Cantidad<>E.PESO_BRUTO-E.TARA AND A.TIPO_PRECIO=0 AND " & DimeFiltroMP(False)
+            s = s & " FROM ELEM_RECEPCION E,ARTICULOS A WHERE A.COD_ARTICULO=E.COD_ARTICULO AND E.Cantidad<>E.PESO_BRUTO-E.TARA AND A.TIPO_PRECIO=0 AND " & DimeFiltroMP(False)
             reg = _Sesion.Db.EjecutarSql(s, False)
             MsgBox("Se han corregido " & reg & " registros (por peso)")
 
 
             s = "UPDATE ELEM_RECEPCION SET Cantidad=E.NUM_BULTOS "
-            s = s & " FROM ELEM_RECEPCION E,ARTICULOS A WHERE E.Cantidad<>E.NUM_BULTOS AND A.TIPO_PRECIO=1 AND " & DimeFiltroMP(False)
+            s = s & " FROM ELEM_RECEPCION E,ARTICULOS A WHERE A.COD_ARTICULO=E.COD_ARTICULO AND E.Cantidad<>E.NUM_BULTOS AND A.TIPO_PRECIO=1 AND " & DimeFiltroMP(False)
             reg = _Sesion.Db.EjecutarSql(s, False)
             MsgBox("Se han corregido " & reg & " registros (por ud)")
 
@@ -538,7 +538,7 @@ Partial Public Class FAlmacen
                 Dim CodArt As String = tr(0).ToString
                 ' With old tables the price goes to the PT table. Otherwise finished goods are
                 ' repriced in ELEM_RECEPCION rows with Origen 'Transformacion'.
-                If ChTablasAntiguas.Checked Then
+                If ChTablasAntiguas.Visible And ChTablasAntiguas.Checked Then
                     Call CambiarPrecioPT(CodArt, EsCompra)
                 Else
                     CambiarPrecioElemAlmacen(CodArt, EsCompra, False)
