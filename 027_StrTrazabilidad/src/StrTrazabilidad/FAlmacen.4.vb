@@ -320,8 +320,11 @@ Partial Public Class FAlmacen
             End If
             Dim LineaC As String
             LineaC = Space(8) & Espacios & "TOTAL PESO NETO:   " & LPesoNeto.Text.STR_PonEspacios(15, True, False)
+            StrP.DibujaTexto("N", LineaC, FuenteV, 0, Nothing, 0)
             LineaC = Space(8) & Espacios & "TOTAL VALOR COSTE: " & LImporteCoste.Text.STR_PonEspacios(15, True, False)
+            StrP.DibujaTexto("N", LineaC, FuenteV, 0, Nothing, 0)
             LineaC = Space(8) & Espacios & "TOTAL VALOR VENTA: " & LImporteVenta.Text.STR_PonEspacios(15, True, False)
+            StrP.DibujaTexto("N", LineaC, FuenteV, 0, Nothing, 0)
 
 
             Dim ResultadoError As String = ""
