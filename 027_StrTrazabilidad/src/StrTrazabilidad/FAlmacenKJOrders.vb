@@ -346,8 +346,8 @@ Public Class FAlmacenKJOrders
                 Dim UnidadCaja As Integer = _Sesion.Db.A_Integer(FL("UDS_CAJA"))
                 ' The decimal part of UDS is added as loose units, e.g. UDS 3.4 with UDS_CAJA 12
                 ' gives 3*12 + 4 = 40 units.
-                Dim UdsTotales As Integer = CInt(Uds) * UnidadCaja
-                UdsTotales = UdsTotales + CInt((Uds - CInt(Uds)) * 10)
+                Dim UdsTotales As Integer = CInt(Fix(Uds)) * UnidadCaja
+                UdsTotales = UdsTotales + CInt((Uds - Fix(Uds)) * 10)
 
                 Dim Peso As Double = UdsTotales * _Sesion.Db.A_Double(FL("PESO_MEDIO"))
                 Dim PUtil As Double = _Sesion.Db.A_Double(FL("UTIL_LIMPIEZA"))
