@@ -97,10 +97,10 @@ Public Class FArtRangosPeso
 
     Private Sub TSB_Cancelar_Click(sender As Object, e As EventArgs) Handles TSB_Cancelar.Click
         Try
-            ' Dropping the sets discards unsaved changes. Rellenar then reloads only the current
-            ' tab's set and leaves edit mode.
-            _DS_Rangos = Nothing
-            _DS_Lineas = Nothing
+            ' Rejecting the changes in both sets discards unsaved changes. Rellenar then reloads
+            ' only the current tab's set and leaves edit mode.
+            If _DS_Rangos IsNot Nothing Then _DS_Rangos.RejectChanges()
+            If _DS_Lineas IsNot Nothing Then _DS_Lineas.RejectChanges()
             Rellenar()
         Catch ex As Exception : SW.Util.MostrarError(ex, "")
         End Try
