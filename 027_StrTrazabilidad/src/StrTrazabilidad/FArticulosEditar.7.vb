@@ -124,8 +124,13 @@ Partial Public Class FArticulosEditar
                 ' Example: folder "C:\Fotos", code "A01", extension "jpg" gives
                 ' "C:\Fotos\A01.jpg".
                 RutaImagen = ArticulosFotosRuta & "\" & CodArticulo & "." & ArticulosFotosExt
-                ' Image.FromFile keeps the file locked for as long as the image is in use.
-                If IO.File.Exists(RutaImagen) Then ImageArticulo.Image = Image.FromFile(RutaImagen)
+                ' Image.FromFile keeps the file locked for as long as the image is in use, so a
+                ' copy is shown and the file image is disposed straight away.
+                If IO.File.Exists(RutaImagen) Then
+                    Using ImgFichero As Image = Image.FromFile(RutaImagen)
+                        ImageArticulo.Image = New Bitmap(ImgFichero)
+                    End Using
+                End If
             End If
 
             If CodArticulo = "" Then
@@ -235,10 +240,9 @@ Partial Public Class FArticulosEditar
                 ' If Nuevo returns Nothing, the function falls through and returns False, and the
                 ' form stays open.
                 If _ST.Core.Empresa.Articulos.Nuevo(CpVal, VlVal) IsNot Nothing Then
-                    ' The WHERE clause filters only on FECHA_ALTA IS NULL, so this stamps the
-                    ' current date and user on every ARTICULOS row that still has no entry date,
-                    ' not just on the row inserted above.
-                    _Sesion.Db.EjecutarSql("UPDATE ARTICULOS SET FECHA_ALTA=" & _Sesion.Db.SQL.A_Fecha(_ST.Core.DimeFecha) & ",USUARIO_ALTA=" & _ST.Usuario.SQL_EntreComillas & " WHERE FECHA_ALTA IS NULL")
+                    ' Stamps the current date and user on the row inserted above when it still
+                    ' has no entry date.
+                    _Sesion.Db.EjecutarSql("UPDATE ARTICULOS SET FECHA_ALTA=" & _Sesion.Db.SQL.A_Fecha(_ST.Core.DimeFecha) & ",USUARIO_ALTA=" & _ST.Usuario.SQL_EntreComillas & " WHERE FECHA_ALTA IS NULL AND COD_ARTICULO=" & TCodigo.Text.SQL_EntreComillas)
                     ' From here on the form is in edit mode, so a later save updates this code
                     ' instead of inserting it again.
                     CodArticulo = TCodigo.Text
