@@ -422,7 +422,7 @@ Partial Class FArticulosEditar
         Me.LUsuarioModifica.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.LUsuarioModifica.Size = New System.Drawing.Size(78, 13)
         Me.LUsuarioModifica.TabIndex = 112
-        Me.LUsuarioModifica.Text = "Usuario de alta"
+        Me.LUsuarioModifica.Text = "Usuario de modificación"
         '
         'TFechaExport
         '
