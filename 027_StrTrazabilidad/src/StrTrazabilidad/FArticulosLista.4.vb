@@ -127,8 +127,9 @@ Partial Public Class FArticulosLista
     End Function
     Private Function NuevaFamilia() As Boolean
         Try
-            ' There is no permission check here. The list is rebuilt only when the dialog returns
+            ' Create permission is required. The list is rebuilt only when the dialog returns
             ' OK.
+            If _PermisosNuevo = False Then : Msgbox("No tiene permisos") : Exit Function : End If
             If ModGlobal._ST.Core.Empresa.Familias.WinPantallaNuevo() = DialogResult.OK Then
                 Me.RellenaLV() : Return True
             End If
