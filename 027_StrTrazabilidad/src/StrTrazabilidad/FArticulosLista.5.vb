@@ -461,7 +461,7 @@ Partial Public Class FArticulosLista
                 SW.Util.DarMensaje("Cancelado")
             End If
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
