@@ -39,8 +39,8 @@ Public Class FClonarFechasPeriodo
             If IsDate(THasta.Text) Then
                 Hasta = DateValue(THasta.Text)
             Else
-                ' An unparseable end date becomes the OLE Automation zero date, not an error.
-                Hasta = Date.FromOADate(0)
+                MsgBox("Fecha incorrecta")
+                Exit Sub
             End If
             ' The item index is returned, so the order of items added in Load defines its meaning;
             ' 0 means once.
