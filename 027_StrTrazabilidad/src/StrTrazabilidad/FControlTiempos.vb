@@ -171,9 +171,10 @@ Public Class FControlTiempos
             Dim Codigo As String = SW.Form.Control.LV.SeleccionId(LV, True)
             ' An empty id means there is no row to open, so no dialog is shown.
             If Codigo <> "" Then
-                Dim F As New FControlTiemposRegistro
-                F.Codigo = Codigo
-                Call F.ShowDialog()
+                Using F As New FControlTiemposRegistro
+                    F.Codigo = Codigo
+                    Call F.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             Call SW.Util.MostrarError(ex, "")
@@ -265,11 +266,12 @@ Public Class FControlTiempos
         Try
             Dim Codigo As String = SW.Form.Control.LV.SeleccionId(LV, True)
             If Codigo <> "" Then
-                Dim F As New FControlTiemposRegistro
-                F.Codigo = Codigo
-                ' This opens the same dialog as editing, but asks it to set the end date.
-                F.FijarFechaFin = True
-                Call F.ShowDialog()
+                Using F As New FControlTiemposRegistro
+                    F.Codigo = Codigo
+                    ' This opens the same dialog as editing, but asks it to set the end date.
+                    F.FijarFechaFin = True
+                    Call F.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             Call SW.Util.MostrarError(ex, "")
