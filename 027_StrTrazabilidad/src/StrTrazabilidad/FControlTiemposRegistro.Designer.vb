@@ -475,7 +475,7 @@ Partial Class FControlTiemposRegistro
         'FControlTiemposRegistro
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(404, 466)
+        Me.ClientSize = New System.Drawing.Size(404, 496)
         Me.Controls.Add(Me.GrCreado)
         Me.Controls.Add(Me.LInfo)
         Me.Controls.Add(Me.LCancelar)
