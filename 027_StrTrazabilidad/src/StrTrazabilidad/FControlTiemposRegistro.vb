@@ -196,7 +196,7 @@ Public Class FControlTiemposRegistro
                 ' statement.
                 If NumFilas Then
                     ' Hours are recalculated only after the write, so they use the saved times.
-                    ClControlTiempos.CalcularHoras(Me.Codigo)
+                    ClControlTiempos.CalcularHoras(If(Me.Codigo = "", Id, Me.Codigo))
                     Return True
                 Else
                     MsgBox("ERROR GRABANDO REGISTRO" & vbNewLine & Sql)
