@@ -131,7 +131,7 @@ Class FDatosOrigen
         Set(value As String)
             ' Clearing the expiry date keeps the previous text in fechaCaducidadAnterior, so the
             ' calendar can still start from it after the box is emptied.
-            If value = "" Then
+            If value = "" AndAlso TFechaCad.Text <> "" Then
                 fechaCaducidadAnterior = TFechaCad.Text
             End If
             TFechaCad.Text = value
