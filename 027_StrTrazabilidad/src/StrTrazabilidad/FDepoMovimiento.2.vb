@@ -62,7 +62,7 @@ Partial Public Class FDepoMovimiento
 #Region "Load"
     Private Sub FDepoMovimiento_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Any error in Load is swallowed silently. The steps after the failing one are skipped,
+        ' Any error in Load is shown to the user. The steps after the failing one are skipped,
         ' leaving those controls unfilled.
         Try
 
@@ -124,6 +124,7 @@ Partial Public Class FDepoMovimiento
             End If
 
         Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 #End Region
