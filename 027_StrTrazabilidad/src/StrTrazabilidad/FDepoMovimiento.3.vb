@@ -79,6 +79,8 @@ Partial Public Class FDepoMovimiento
 
       Catch ex As Exception
 
+         MostrarError(ex, "")
+
       End Try
 
    End Function
@@ -209,15 +211,16 @@ Partial Public Class FDepoMovimiento
          Dim sSql As String = "SELECT DISTINCT P.COD_ARTICULO,A.NOMBRE"
          sSql += " FROM TB_DEPO_ELEM AS P"
          sSql += " JOIN TB_DEPO_CAB C ON P.COD_DEPO_E=C.COD_DEPO"
+         sSql += " JOIN TB_DEPO_CAB_PROP PP ON PP.COD_DEPO=C.COD_DEPO"
          sSql += " JOIN ARTICULOS A ON A.COD_ARTICULO=P.COD_ARTICULO"
          sSql += " WHERE P.FECHA_SALIDA IS NULL"
 
-         ' The article list is limited to the header's customer and to items without an exit date.
-         sSql &= " AND C.TIPO_TERCERO=" & _Sesion.Db.SQL.PonComillas(LCodTipoTercero.Text) & " AND C.COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(LCodTercero.Text)
+         ' The article list is limited to the owner's customer and to items without an exit date.
+         sSql &= " AND PP.TIPO_TERCERO=" & _Sesion.Db.SQL.PonComillas(LCodTipoTercero.Text) & " AND PP.COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(LCodTercero.Text)
          If LCodCentro.Text <> "" Then
-            sSql &= " AND C.COD_CENTRO=" & _Sesion.Db.SQL.PonComillas(LCodCentro.Text) & " "
+            sSql &= " AND PP.COD_CENTRO=" & _Sesion.Db.SQL.PonComillas(LCodCentro.Text) & " "
          Else
-            sSql &= " AND C.COD_CENTRO IS NULL"
+            sSql &= " AND PP.COD_CENTRO IS NULL"
          End If
          sSql &= " ORDER BY P.COD_ARTICULO"
 
