@@ -52,7 +52,11 @@ Partial Public Class FDepoMovimiento
                 ' Lot2 is column 5 without the lot column and column 6 with it.
                 lote2 = drResumen(5 + ini).ToString
                 DesNuevoPeso &= " lote2:" & lote2
-                cc &= " AND E.LOTE2=" & _Sesion.Db.SQL.PonComillas(lote2)
+                If lote2 = "" Then
+                    cc &= " AND E.LOTE2 IS NULL"
+                Else
+                    cc &= " AND E.LOTE2=" & _Sesion.Db.SQL.PonComillas(lote2)
+                End If
             End If
 
             If SW.Util.StrInputBox("Peso neto de salida para el artículo: " & Art & vbCrLf &
@@ -87,6 +91,7 @@ Partial Public Class FDepoMovimiento
             End If
 
         Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
