@@ -74,12 +74,12 @@ Public Class FDespieces
 
             ' bi counts how deeply RellenaRama is nested across its recursive calls. A breakdown
             ' where an element contains itself would otherwise recurse forever, so the walk stops
-            ' at 100 levels, warns the user, and resets the counter for the next fill.
+            ' at 100 levels, warns the user once, and each level gives back its count on the way out.
             If bi < 0 Then bi = 0
             bi = bi + 1
             If bi > 100 Then
                 MsgBox("Los despieces están mal definidos. Un elemento no puede contenerse a si mismo", MsgBoxStyle.OkOnly)
-                bi = 0
+                bi = bi - 1
                 Return False
             End If
 
@@ -125,7 +125,7 @@ Public Class FDespieces
                             TVN1.Tag = "H~" & drRow(0).ToString & "~P~" & sPadre & "~D~" & sDespiece
                             TVN1.Text = Extensiones.AjustaLongitud(drRow(0).ToString, 10, False) & " " & drRow(1).ToString
                             TVN.Nodes.Add(TVN1)
-                            If Not RellenaRama(TVN1) Then MsgBox("HUBO ERRORES RELLENANDO LA RAMA: " & TVN1.Tag.ToString, MsgBoxStyle.OkOnly) : Return False
+                            If Not RellenaRama(TVN1) Then bi = bi - 1 : Return False
                         Next drRow
                     End If
                 End If
