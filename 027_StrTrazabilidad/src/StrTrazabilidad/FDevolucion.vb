@@ -110,6 +110,7 @@ Public Class FDevolucion
                             Existe = True
                             GenerarAbono(CodPedido)
                             Contador += 1
+                            If CodPedido = "" Then LV.Items.RemoveAt(I)
                             Exit For
                         End If
                     Next
