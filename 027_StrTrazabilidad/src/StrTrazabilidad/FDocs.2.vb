@@ -136,6 +136,7 @@ Partial Public Class FDocs
             ' writes nothing here.
             Select Case z_TipoDoc
                 Case TiposDocumentos.PedV, TiposDocumentos.AlbV
+                    StrGrFecha.StrGr.Rows.Add()
                     StrGrFecha.StrGr.Item(0, 8).Value = "Expedición"
                 Case Else
             End Select
