@@ -458,12 +458,12 @@ Partial Class FDocs
 
   Private Sub ImpresoraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImpresoraToolStripMenuItem.Click
     Try
-      ' The settings object is created and shown only while _PSettings is Nothing. Later clicks
-      ' keep the first choice.
+      ' The settings object is created only while _PSettings is Nothing and is shown on every
+      ' click, so a later click can change the choice.
       If _PSettings Is Nothing Then
         Me._PSettings = New Printing.PrinterSettings
-        SW.Impresora.Mostrar(Me._PSettings)
       End If
+      SW.Impresora.Mostrar(Me._PSettings)
     Catch ex As Exception
       SW.Util.MostrarError(ex, "")
     End Try
@@ -576,16 +576,18 @@ Partial Class FDocs
   Private Sub AnularSeleccionMenuItem_Click(sender As Object, e As EventArgs) Handles AnularSeleccionMenuItem.Click
     Try
 
-      ' Each selected row is sent separately, so in line mode the same Id can be passed once per
-      ' selected line.
+      ' Each document Id is sent once, even when several of its lines are selected in line
+      ' mode.
       Dim z_ListaMensajes As New SW.FListaMensajes
       Dim z_Anulados As Integer = 0
       Dim z_MalAnulados As Integer = 0
       Dim z_Error As String = ""
+      Dim z_Procesados As New System.Collections.Generic.List(Of Integer)
 
       For i As Integer = 0 To Me.StrGr.StrGr.SelectedRows.Count - 1
         Dim z_Id As Integer = Me.StrGr.ValorI(0, Me.StrGr.StrGr.SelectedRows(i).Index)
-        If z_Id <> 0 Then
+        If z_Id <> 0 AndAlso Not z_Procesados.Contains(z_Id) Then
+          z_Procesados.Add(z_Id)
           ' z_Error is shared by all calls in the loop.
           If StrTrazabilidad.StrT.Doc.Anular(z_Id, Me.z_TipoDoc, z_Error) Then
             z_Anulados += 1
@@ -618,9 +620,11 @@ Partial Class FDocs
       Dim z_MalBorrados As Integer = 0
 
       ' Rows whose Id is 0 are skipped and not counted as failures.
+      Dim z_Procesados As New System.Collections.Generic.List(Of Integer)
       For i As Integer = 0 To Me.StrGr.StrGr.SelectedRows.Count - 1
         Dim z_Id As Integer = Me.StrGr.ValorI(0, Me.StrGr.StrGr.SelectedRows(i).Index)
-        If z_Id <> 0 Then
+        If z_Id <> 0 AndAlso Not z_Procesados.Contains(z_Id) Then
+          z_Procesados.Add(z_Id)
           If StrTrazabilidad.StrT.Doc.Borrar(z_Id, Me.z_TipoDoc) Then
             z_Borrados += 1
           Else
