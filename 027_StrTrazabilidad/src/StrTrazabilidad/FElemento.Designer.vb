@@ -1315,7 +1315,7 @@ Partial Class FElemento
         Me.TextBox8.Name = "TextBox8"
         Me.TextBox8.Size = New System.Drawing.Size(112, 20)
         Me.TextBox8.TabIndex = 49
-        Me.TextBox8.Tag = "PAIS_DESPIECE"
+        Me.TextBox8.Tag = "NRS_DESPIECE"
         'Label33
         Me.Label33.AutoSize = True
         Me.Label33.BackColor = System.Drawing.SystemColors.Control
