@@ -458,6 +458,7 @@ Partial Public Class FElementosLista
             Dim NReg As Integer = _StrGrid.GridV.RowCount
 
             LNRegistros.Text = Format(NReg, "")
+            Return True
 
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
