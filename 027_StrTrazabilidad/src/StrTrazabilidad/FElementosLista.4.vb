@@ -233,6 +233,12 @@ Partial Public Class FElementosLista
                 If InStr(Campo, ".") > 0 Then
                     SL.Datos.VCad(Campo, ".")
                 End If
+                ' An entry-date lower or upper bound goes to its own end of the range.
+                If Campo.Trim = "FECHAENTRADA >" Then
+                    Campo = "FECHAENTRADADESDE"
+                ElseIf Campo.Trim = "FECHAENTRADA <" Then
+                    Campo = "FECHAENTRADAHASTA"
+                End If
                 ' Removes what is left of ">=" or "<=" after cutting at "=", so "FECHAENTRADA >"
                 ' matches its Case.
                 Campo = Campo.Replace(" >", "")
@@ -445,6 +451,7 @@ Partial Public Class FElementosLista
                 FList.NuevaLinea(Error0 & " FALLOS *****")
             End If
             FList.ShowDialog()
+            FList.Dispose()
             ' The list is refilled only after the log is closed. An exception inside the loop
             ' skips both the log and the refresh.
             RellenaLV()
