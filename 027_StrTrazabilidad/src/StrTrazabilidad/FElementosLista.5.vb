@@ -73,11 +73,11 @@ Partial Public Class FElementosLista
             ' ELEMPROC rows are edited through the ELEM_RECEPCION table.
             If TablaE.ToUpper = "ELEMPROC" Then TablaE = "ELEM_RECEPCION"
             ' No empty-Id check here, unlike the other current-row actions, and any exception
-            ' below is discarded without a message.
+            ' below is reported through MostrarError.
             _ST.Core.Empresa.ProduccionElementos.WinPantallaEditarId(Id)
             Elemento.PantallaEditar(Id, TablaE)
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -333,20 +333,20 @@ Partial Public Class FElementosLista
     Private Sub TSM_SelMarcarComoFinalizados_Click(sender As Object, e As EventArgs) Handles TSM_SelMarcarComoFinalizados.Click
         Try
             ' Sets CH_FINALIZADO to the fixed value 1 for the selection. Any exception is
-            ' discarded without a message.
+            ' reported through MostrarError.
             StrT.Datos.CambiarSeleccion(Seleccion(), DimeTabla(), "CH_FINALIZADO", "Finalizado", True, "1", "", "ID", LInfo)
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
     Private Sub TSM_SelMarcarComoPteFinalizar_Click(sender As Object, e As EventArgs) Handles TSM_SelMarcarComoPteFinalizar.Click
         Try
-            ' Sets CH_FINALIZADO back to 0. Any exception is discarded without a message, as with
+            ' Sets CH_FINALIZADO back to 0. Any exception is reported through MostrarError, as with
             ' marking finished.
             StrT.Datos.CambiarSeleccion(Seleccion(), DimeTabla(), "CH_FINALIZADO", "Finalizado", True, "0", "", "ID", LInfo)
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
