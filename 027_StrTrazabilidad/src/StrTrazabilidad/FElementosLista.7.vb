@@ -227,12 +227,16 @@ Partial Public Class FElementosLista
                 For Each Dr As DataRow In Seleccion.Rows
                     Dim Id0 As String = Dr(0).ToString
                     If Id0 <> "" Then
-                        ' An ID counts as moved once it has been taken off its current order. The
-                        ' expedition onto PediD happens only after that succeeds, so a failed
-                        ' removal never duplicates the ID on the new order.
+                        ' An ID counts as moved once it has been taken off its current order and
+                        ' added to PediD. The expedition onto PediD happens only after the removal
+                        ' succeeds, so a failed removal never duplicates the ID on the new order.
                         If _ST.Core.Empresa.Docs.AlbV.DesasignarId(Id0, 0, 0, False, ML) Then
-                            _ST.Core.Empresa.Docs.AlbV.ExpedicionPorId(PediD, 0, Id0, True, "NL", "", "", 0, 0, 0, 0, False, 0, False, False, False, 0, 0, False, 0, 0, 0, "")
-                            NOK += 1
+                            If _ST.Core.Empresa.Docs.AlbV.ExpedicionPorId(PediD, 0, Id0, True, "NL", "", "", 0, 0, 0, 0, False, 0, False, False, False, 0, 0, False, 0, 0, 0, "") Then
+                                NOK += 1
+                            Else
+                                ML.NuevaLinea("** Fallo al añadir al pedido " & PediD & ": " & Id0)
+                                NErr += 1
+                            End If
                         Else
                             ML.NuevaLinea("** Fallo " & Id0)
                             NErr += 1
