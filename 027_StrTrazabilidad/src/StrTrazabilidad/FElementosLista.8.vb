@@ -194,6 +194,7 @@ Partial Public Class FElementosLista
 		Try
 
 			Dim CorrectosLote As Integer = 0
+			If Seleccion() Is Nothing Then Exit Sub
 			Dim FallosLote As Integer = 0
 			Dim msg As New FListaMensajes
 			For Each Fila As DataRow In Seleccion().Rows
