@@ -163,7 +163,7 @@ Partial Public Class FEmpresa
                     _ST.Core.Empresa.Siglas.WinPantallaSeleccionar(CType(sender, TextBox), "{Codigo},{Nombre}")
             End Select
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex)
         End Try
     End Sub
 #End Region
@@ -272,11 +272,17 @@ Partial Public Class FEmpresa
                 MsgBox("Error seleccionando control")
             Else
                 Dim F1 As String = TCampo.Text
+                Dim Anterior As Image = Campo.Image
                 If F1 <> "" AndAlso IO.File.Exists(F1) Then
-                    Dim BMP1 As New Bitmap(F1)
-                    Campo.Image = BMP1
+                    Using BMP0 As New Bitmap(F1)
+                        Dim BMP1 As New Bitmap(BMP0)
+                        Campo.Image = BMP1
+                    End Using
                 Else
                     Campo.Image = Nothing
+                End If
+                If Anterior IsNot Nothing Then
+                    Anterior.Dispose()
                 End If
             End If
         Catch ex As Exception
