@@ -366,6 +366,9 @@ Public Class FEstructuraEscanear
 
             End If
 
+        Catch ex As Exception
+            SW.Util.MostrarError(ex)
+        Finally
             ' Resets for the next item, so its first barcode is again read with the N_CODIGO 1
             ' layout.
             _Barras1 = ""
@@ -375,8 +378,6 @@ Public Class FEstructuraEscanear
             LPesoNeto.Text = ""
             LBultos.Text = ""
 
-        Catch ex As Exception
-            SW.Util.MostrarError(ex)
         End Try
     End Function
 
@@ -431,7 +432,7 @@ Public Class FEstructuraEscanear
                     ' An Enter with an empty box is ignored, so it does not advance the counter.
                     If TId.Text = "" Then
                     Else
-                        InterpretarCodigo(TId.Text)
+                        InterpretarCodigo((TId.Text))
                     End If
             End Select
         Catch ex As Exception
