@@ -41,10 +41,10 @@ Public Class FEtiWatcher
                 lImp = _ST.Core.Utilidades.Etiquetado.ImprimeEtiqueta(15, sTexto, 1, Nothing, 0)
                 Try
                     ' Deleting the file after printing keeps later events for it from printing the
-                    ' label again.
-                    IO.File.Delete(sRuta)
+                    ' label again. A failed print leaves the file for a later event.
+                    If lImp Then IO.File.Delete(sRuta)
                 Catch ex As Exception
-
+                    SW.Util.MostrarError(ex, "")
                 End Try
             End If
         Catch ex As Exception
