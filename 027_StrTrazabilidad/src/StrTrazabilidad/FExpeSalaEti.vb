@@ -39,6 +39,8 @@ Public Class FExpeSalaEti
         Dim numCopias As Integer
         Dim etiquetasNoImpresas As Integer
 
+        If _Imprimiendo Then Return 0
+
         Try
 
             sTipoArticulo = Me.TTipoArt.Text
@@ -232,7 +234,7 @@ siguiente_paso2:
                 Next
 
 
-                If Me.TabC.SelectedIndex = 0 Or Me.ChMostrarLog.Checked Then
+                If Me.TabC.SelectedIndex = 0 Or Not Me.ChMostrarLog.Checked Then
 
 
                 Else
@@ -253,10 +255,15 @@ siguiente_paso4:
                     If MsgBox("¿Desea que sea posible volver a sacar las etiquetas?", vbYesNo) = MsgBoxResult.Yes Then
                         Cursor.Current = Cursors.WaitCursor
 
-                        ' Clears ETI_PREP on every line whose value is later than dAhora,
-                        ' whichever run set it. Those lines then match the ETI_PREP IS NULL filter
+                        ' Clears ETI_PREP on the lines this run went through whose value is later
+                        ' than dAhora. Those lines then match the ETI_PREP IS NULL filter
                         ' again.
-                        i = _Sesion.Db.EjecutarSql("UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVLin & " SET ETI_PREP=NULL WHERE ETI_PREP>" & _Sesion.Db.SQL.A_Fecha(dAhora, True), False)
+                        i = 0
+                        Dim n As Integer
+                        For n = 0 To kk - 1
+                            fila = tablaPedidos.Rows(n)
+                            i = i + _Sesion.Db.EjecutarSql("UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVLin & " SET ETI_PREP=NULL WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(fila("COD_PEDIDO").ToString) & " AND SIGES_NMLINEA=" & CStr(_Sesion.Db.A_Integer(fila("SIGES_NMLINEA"))) & " AND ETI_PREP>" & _Sesion.Db.SQL.A_Fecha(dAhora, True), False)
+                        Next
                         MsgBox(CStr(i) & " REGISTROS AFECTADOS")
 
                         Cursor.Current = Cursors.Default
@@ -275,6 +282,7 @@ siguiente_paso4:
             ' Runs on every exit, early returns included, so F1 goes back to focusing the order
             ' box.
             _Imprimiendo = False
+            LImpr.Visible = False
             Me.LInfo.Text = ""
             Cursor.Current = Cursors.Default
 
