@@ -149,9 +149,12 @@ Public Class FFichaCalidad
                         Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "UDS", _Sesion.Db.SQL.A_Numero(Row(5).ToString.A_Double), False)
                         Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "KGS", _Sesion.Db.SQL.A_Numero(Row(6).ToString.A_Double), False)
                         Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "OBSERVACION", Row(7).ToString, True)
-                        ' A failed insert only shows a message. The loop goes on with the next
-                        ' row, and the method still returns True.
-                        If _Sesion.Db.EjecutarSql(Sql, False) = 0 Then MsgBox("Error grabando linea")
+                        ' A failed insert shows a message and the method returns False, so the
+                        ' form stays open and the sheet can be saved again.
+                        If _Sesion.Db.EjecutarSql(Sql, False) = 0 Then
+                            MsgBox("Error grabando linea")
+                            Return False
+                        End If
 
                     End If
                 Next
@@ -247,7 +250,7 @@ Public Class FFichaCalidad
             ' Negative handles, such as when no row is focused, are ignored.
             If rowHandle >= 0 Then
                 _StrGrid.GridV.SetRowCellValue(rowHandle, _StrGrid.GridV.Columns(3), CoValor.Text)
-                _StrGrid.GridV.SetRowCellValue(rowHandle, _StrGrid.GridV.Columns(4), CoApto.Text.A_Boolean)
+                _StrGrid.GridV.SetRowCellValue(rowHandle, _StrGrid.GridV.Columns(4), If(CoApto.Text = "", CObj(DBNull.Value), CObj(CoApto.Text.A_Boolean)))
                 _StrGrid.GridV.SetRowCellValue(rowHandle, _StrGrid.GridV.Columns(5), TUds.Text.A_Double)
                 _StrGrid.GridV.SetRowCellValue(rowHandle, _StrGrid.GridV.Columns(6), TKgs.Text.A_Double)
                 _StrGrid.GridV.SetRowCellValue(rowHandle, _StrGrid.GridV.Columns(7), TObservacion.Text)
