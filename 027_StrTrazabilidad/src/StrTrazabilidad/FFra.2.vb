@@ -313,9 +313,9 @@ Partial Public Class FFra
 
             PonTercero(LTipo.Text, TTercero.Text, TCentro.Text, LTercero, LCentro)
 
-            ' An empty site label means the lookup failed, so the typed site code is cleared
-            ' rather than kept.
-            If LCentro.Text <> "" Then
+            ' An empty site label, or a party label cleared by a site not found, means the lookup
+            ' failed, so the typed site code is cleared rather than kept.
+            If LCentro.Text <> "" And LTercero.Text <> "" Then
                 ST2.Datos.Terceros.Centros.DimeDatos(TTercero.Text, TCentro.Text, LTipo.Text, , , _Observaciones, , , , , TarifaCentro)
                 If BLineas.Visible Then
                     BLineas.Focus()
