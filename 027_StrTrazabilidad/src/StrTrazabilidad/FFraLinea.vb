@@ -52,7 +52,7 @@ Friend Class FFraLinea
             ' Purchases and sales write to different header and line tables. Everything saved
             ' later uses the pair chosen here.
             If EsCompra Then
-                TabC.TabPages(0).Visible = False
+                TabC.TabPages(0).Enabled = False
                 TablaCab = TablaFraCCab
                 TablaLin = TablaFraCLin
             Else
@@ -483,6 +483,7 @@ Friend Class FFraLinea
                     ' TCodArt_Leave sets OUd_0/OUd_1 from the article and would overwrite the
                     ' choice made below.
                     TCodArt_Leave(TCodArt, New System.EventArgs)
+                    If TCodArt.Text = "" Then Exit Sub
                     ' The weight carries two implied decimals. For example, "01250" gives 12.5 kg.
                     Peso = Mid(Tx, 8, 5).A_Double / 100
                     TUd2.Text = Peso
@@ -492,6 +493,7 @@ Friend Class FFraLinea
                     CodArt = Mid(Tx, 3, 5)
                     TCodArt.Text = CodArt
                     TCodArt_Leave(TCodArt, New System.EventArgs)
+                    If TCodArt.Text = "" Then Exit Sub
                     ' In a price code the value is taken as is, with no decimal shift, and the
                     ' quantity is fixed to one unit.
                     PtasD = Mid(Tx, 8, 5).A_Double
