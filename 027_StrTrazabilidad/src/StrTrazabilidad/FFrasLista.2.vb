@@ -172,7 +172,7 @@ Partial Public Class FFrasLista
                     If IsDBNull(DatosFra(14)) Then
                     Else
                         If MsgBox("La fra " & CodFra & " fue pasada por EDI el día " &
-                                  Format(DatosFra(14), "dd/MM/yyyy hh:mm") & vbLf & "¿Desea pasarla otra vez?",
+                                  Format(DatosFra(14), "dd/MM/yyyy HH:mm") & vbLf & "¿Desea pasarla otra vez?",
                                   vbYesNo) = MsgBoxResult.No Then
                             Exit Function
                         End If
