@@ -167,7 +167,7 @@ Public Class FGenerarLiquidaciones
 
                                         Dim CodArticuloLin As String = drArticuloLin.Item(0).ToString
                                         Dim SqlArticuloCodLin As String = SqlArticuloT
-                                        SqlArticuloCodLin = SqlArticuloCodLin.Replace("{{CodArticulo}}", CodArticuloLin)
+                                        SqlArticuloCodLin = SqlArticuloCodLin.Replace("{{CodArticulo}}", EscaparSql(CodArticuloLin))
                                         ' para que me reemplace el coddem del artículo hace falta que lo encuentre
 
                                         If SqlArticuloCodLin <> "" Then
@@ -193,6 +193,7 @@ Public Class FGenerarLiquidaciones
                                         Dim PrecioLin As String = Precio
                                         ' Calculo las tarifas
                                         While InStr(PrecioLin, "{{Tarifa") > 0
+                                            Dim PrecioAnterior As String = PrecioLin
                                             ' Tariff quantities start as the line's units and kg.
                                             ' They are replaced by column 0 of the tariff queries
                                             ' when those return a row. Negative values are
@@ -217,6 +218,7 @@ Public Class FGenerarLiquidaciones
                                                 Dim TipoTarifa As String = STR_TextoEntreTexto(PrecioLin, "{{Tarifa:", "}}", 0)
                                                 PrecioLin = PrecioLin.Replace("{{Tarifa:" & TipoTarifa & "}}", _ST.Core.Empresa.Tarifas.DimePrecio(EsCompra, TipoTarifa, CodArticuloLin, Math.Max(UnidadesTarifa, 0), Math.Max(KgTarifa, 0), "", "", False, "", "", False, Nothing, 0).ToString)
                                             End If
+                                            If PrecioLin = PrecioAnterior Then Exit While
                                         End While
                                         Call SL.Datos.ReemplazarCamposEntreTexto(PrecioLin, drArticuloLin, SL.__DB.TiposConexion.SqlServer, "##", "##", False)
                                         ' Template literals use "." as the decimal point. For
@@ -388,7 +390,7 @@ Public Class FGenerarLiquidaciones
                     CodLiq = CodLiq.Trim
                     If CodLiq <> "" Then
                         Dim TipoLiq As String = _ST.Core.Empresa.Liquidaciones.ValorCampo(CodLiq, "TipoLiq", False).ToString
-                        If TipoLiq = "" Then Return True
+                        If TipoLiq = "" Then Continue For
 
                         Dim SSQLLin As String = _ST.Core.Empresa.Liquidaciones._LiqTipos.ValorCampo(TipoLiq, "SqlTerceros", False).ToString
 
@@ -400,7 +402,7 @@ Public Class FGenerarLiquidaciones
                     End If
                 Next
 
-                _GridTerceros.RellenaLista(SSQL)
+                If SSQL <> "" Then _GridTerceros.RellenaLista(SSQL)
             End If
 
         Catch ex As Exception
