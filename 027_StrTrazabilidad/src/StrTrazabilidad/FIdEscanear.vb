@@ -376,6 +376,7 @@ Public Class FIdEscanear
                             If ModKJ.RegistrarEntradaKj(ElId, NKj, Me.LAsociarAValor.Text, Me.LInfo, Err) Then
                                 Dim lvi As New ListViewItem(ElId)
                                 LV.Items.Add(ElId)
+                                Return True
                             Else
                                 ' On failure, the error text is listed in place of the ID, so the
                                 ' list mixes IDs and messages.
