@@ -85,7 +85,7 @@ Public Class FInfoGanaderos
             LCuentaAtras.Text = "..##.."
             'Deshabilitamos la Timer todo el tiempo que haya carga
 
-            LCuentaAtras.Text = CInt(Timer1.Interval / 1000).ToString
+            LCuentaAtras.Text = CInt(TIntervalo.Text.A_Integer).ToString
             RellenaLista(_StrGridPte, True)
             RellenaLista(_StrGridFin, False)
             Timer2.Start()
