@@ -358,6 +358,7 @@ Partial Public Class FKJ
             ' Reached only when no exception occurred. The Finally block still refreshes the
             ' request list either way.
             Fm.ShowDialog()
+            Fm.Dispose()
 
         Catch ex As Exception
             Util.MostrarError(ex, "")
