@@ -222,7 +222,8 @@ Public Class FLiquidacionEditar
             Else
                 MsgBox("No hay pagos realizados")
             End If
-        Catch
+        Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
