@@ -184,7 +184,7 @@ Public Class FLiquidacionPagos
                     It.SubItems.Add(R.Item(12).ToString)
                     It.SubItems.Add(R.Item(13).ToString)
                     It.SubItems.Add(R.Item(14).ToString)
-                    It.SubItems.Add(Format(CDate(R.Item(15)), "d"))
+                    It.SubItems.Add(If(IsDBNull(R.Item(15)), "", Format(CDate(R.Item(15)), "d")))
                     It.SubItems.Add(R.Item(16).ToString)
                     ' Column 17 holds the EUR amount. The printed subtotals read it back from
                     ' here.
@@ -322,7 +322,7 @@ Salida:
                     SPR.DibujaTexto("N", Space(MargenInicial - 3) & New String("—"c, Len(S)), FC)
                 End If
                 Banco = It.SubItems(3).Text
-                If Banco <> BancoAnte Then
+                If Banco <> BancoAnte OrElse MP <> MPAnte Then
                     If Cont > 0 Then ImprimeSubtotal(SPR, MedioPago, Cont, Subtotal, sTT, sBancoAnte)
                     SPR.DibujaTexto("T", "", FC)
                     SPR.DibujaTexto("T", "", FC)
