@@ -53,10 +53,10 @@ Public Class FLiquidaciones
     Private Sub ComprobarExp()
         If OExp_0.Checked Then
             MeSelExportar.Enabled = True
-            RellenaLV()
         Else
             MeSelExportar.Enabled = False
         End If
+        RellenaLV()
     End Sub
     ''' <summary>
     ''' Builds the WHERE fragment shared by the list and by the StrInformes report. Returns an empty
@@ -148,11 +148,11 @@ Public Class FLiquidaciones
             Dim prop(8) As SW.Form.Control.LV.PropiedadesColumnas
             prop(0).Columna = 4 : prop(0).Formato = "d"
             prop(1).Columna = 5 : prop(1).Formato = "d"
-            prop(2).Columna = 6 : prop(2).Sumar = True : prop(2).Formato = Gl_FormatoEur
-            prop(3).Columna = 8 : prop(3).Sumar = True : prop(3).Formato = Gl_FormatoEur
-            prop(4).Columna = 10 : prop(4).Sumar = True : prop(4).Formato = Gl_FormatoEur
-            prop(5).Columna = 12 : prop(5).Sumar = True : prop(5).Formato = Gl_FormatoEur
-            prop(6).Columna = 13 : prop(6).Sumar = True : prop(6).Formato = Gl_FormatoEur
+            prop(2).Columna = 6 : prop(2).Sumar = True : prop(2).Formato = formatoDivisa
+            prop(3).Columna = 8 : prop(3).Sumar = True : prop(3).Formato = formatoDivisa
+            prop(4).Columna = 10 : prop(4).Sumar = True : prop(4).Formato = formatoDivisa
+            prop(5).Columna = 12 : prop(5).Sumar = True : prop(5).Formato = formatoDivisa
+            prop(6).Columna = 13 : prop(6).Sumar = True : prop(6).Formato = formatoDivisa
             prop(7).Columna = 14 : prop(7).Sumar = True : prop(7).Formato = _ST.Core.FormatoPeso
             prop(8).Columna = 15 : prop(8).Sumar = True : prop(8).Formato = _ST.Core.FormatoPeso
             ' li is the number of rows returned. When it is 0, the totals labels are blanked
@@ -312,7 +312,7 @@ Public Class FLiquidaciones
             Dim prop(2) As SW.Form.Control.LV.PropiedadesColumnas
             prop(0).Columna = 3 : prop(0).Sumar = True : prop(0).Formato = formatoDivisa
             prop(1).Columna = 4 : prop(1).Sumar = True : prop(1).Formato = formatoDivisa
-            prop(2).Columna = 5 : prop(2).Sumar = True
+            prop(2).Columna = 2 : prop(2).Sumar = True
             mostrarH.PropColumnas = prop
             mostrarH.MostrarLista(_Sesion.Db, sql, "Listado de retenciones", True, False, True, False, True, Nothing)
 
