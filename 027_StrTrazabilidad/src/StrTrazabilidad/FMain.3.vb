@@ -1,3 +1,4 @@
+Imports System.Linq
 Imports SW.Util
 Imports StrExtensiones.Extensiones
 Imports StrTrazabilidad.StrT
@@ -82,7 +83,7 @@ Partial Public Class FMain
     ''' </summary>
     Private Function ComprobarMdi() As Boolean
         Try
-            For Each ctrlMdi As Control In PanelMdi.Controls
+            For Each ctrlMdi As Control In PanelMdi.Controls.Cast(Of Control)().ToArray()
                 If TypeOf ctrlMdi Is RadioButton Then
                     Dim Rad As RadioButton = DirectCast(ctrlMdi, RadioButton)
                     If Rad.Tag Is Nothing Then
@@ -196,10 +197,11 @@ Partial Public Class FMain
 
     Private Sub ParametrizaciónToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ParametrizacionMenuItem.Click
         Try
-            Dim f1 As New FParametros()
-            ' IniciarParametros is set after the dialog closes whatever its result, so cancelling
-            ' the dialog sets it too.
-            f1.ShowDialog()
+            Using f1 As New FParametros()
+                ' IniciarParametros is set after the dialog closes whatever its result, so
+                ' cancelling the dialog sets it too.
+                f1.ShowDialog()
+            End Using
             _ST.Core.IniciarParametros = True
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
@@ -411,8 +413,9 @@ Partial Public Class FMain
 
     Private Sub GenerarFacturasDeAlmacenamientoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarFacturasDeAlmacenamientoToolStripMenuItem.Click
         Try
-            Dim f1 As New FGenerarFacturasAlmacen()
-            f1.ShowDialog()
+            Using f1 As New FGenerarFacturasAlmacen()
+                f1.ShowDialog()
+            End Using
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
         End Try
@@ -496,6 +499,7 @@ Partial Public Class FMain
             StrT.Utilidades.Bizerba.MostrarPantallaImportarRegistros(False)
             Me.Visible = True
         Catch ex As Exception
+            Me.Visible = True
             SW.Util.MostrarError(ex, "")
         End Try
     End Sub
@@ -525,6 +529,7 @@ Partial Public Class FMain
         Try
             StrT.Etiquetas.PantallaAgenteImpresion()
         Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
