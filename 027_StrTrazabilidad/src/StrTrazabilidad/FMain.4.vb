@@ -113,7 +113,7 @@ Partial Public Class FMain
                 End If
             End If
         Catch ex As Exception
-
+            MostrarError(ex, "")
         End Try
     End Sub
 
@@ -181,6 +181,12 @@ Partial Public Class FMain
             MatVClasificacionTasadoMenuItem.Enabled = _ST.Core.Permisos.TienePermisos("Matanza_V_Op_Clasificacion", False)
 
         Catch ex As Exception
+            MatVPartidasMenuItem.Enabled = False
+            MatVRomaneosMenuItem.Enabled = False
+            MatVDatosBasicosMenuItem.Enabled = False
+            MatVRegistroOrdenMatanzaMenuItem.Enabled = False
+            MatVClasificacionTasadoMenuItem.Enabled = False
+            MostrarError(ex, "")
         End Try
     End Sub
 
@@ -320,9 +326,9 @@ Partial Public Class FMain
 
     Private Sub ImprimirPedidosPendientesPorRutaMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirPedidosPendientesPorRutaMenuItem.Click
         ' The form is shown modally, so the main window waits until it closes.
-        Dim Frm As New FImprimirPedidosPtes
-
-        Frm.ShowDialog()
+        Using Frm As New FImprimirPedidosPtes
+            Frm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub ScicEdiOrdersMenuItem_Click(sender As Object, e As EventArgs) Handles ScicEdiOrdersMenuItem.Click
