@@ -440,7 +440,7 @@ Partial Public Class FMain
             End If
 
         Catch ex As Exception
-
+            Util.MostrarError(ex)
         End Try
     End Sub
 
