@@ -201,10 +201,10 @@ Public Class FMatPLiquidarMaquila
             SQL_UpdatePartida = SQL_UpdatePartida & " AND PARTIDA=" & _Sesion.Db.SQL.PonComillas(Me.z_Partida)
             Try
                 ' A nonzero count closes the form with a message. The form is closed below in
-                ' every other case too, and an update error only shows "Ok".
+                ' every other case too, and an update error is shown.
                 If _Sesion.Db.EjecutarSql(SQL_UpdatePartida, False) <> 0 Then Util.DarMensaje("Partida OK") : Me.Close()
             Catch ex As Exception
-                Util.DarMensaje("Ok")
+                Util.MostrarError(ex, "")
 
             End Try
             Me.Close()
@@ -266,6 +266,7 @@ Public Class FMatPLiquidarMaquila
                         Dim SQL As String = "SELECT COD_ARTICULO,COUNT(ID),SUM(BRUTO-TARA) FROM " & _TablaMat
                         SQL = SQL & " WHERE COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(Me.z_Tercero)
                         SQL = SQL & " AND PARTIDA=" & _Sesion.Db.SQL.PonComillas(Me.z_Partida)
+                        SQL = SQL & " GROUP BY COD_ARTICULO"
                         Dim DT As DataTable = _Sesion.Db.DataTable(SQL, Nothing, "Table", False)
                         If DT Is Nothing OrElse DT.Rows.Count = 0 Then
                             MsgBox("NO HAY REGISTROS DE MATANZA")
