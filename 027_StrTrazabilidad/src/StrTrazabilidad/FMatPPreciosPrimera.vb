@@ -185,11 +185,11 @@ Public Class FMatPPreciosPrimera
         Try
             Dim Sql As String = "SELECT C.Cod_tercero,T.Nombre"
             Sql &= ",SUM(PP.Importe_base) AS ImporteBase,SUM(PP.KG_Canales) AS KgCanales"
-            ' Precio_primera is a plain average per row, while PrecioTestigo is weighted by
-            ' KG_Canales. Example: rows with prices 2.0 and 3.0 and testigo 1.8 and 2.2, at 100 kg
-            ' and 300 kg, give 2.5, (180+660)/400 = 2.1 and a difference of 0.4. NULLIF makes the
-            ' weighted value NULL when the kg total is zero, instead of dividing by zero.
-            Sql &= ",PP.COD_ARTIC_REFERENCIA AS ArtReferencia,SUM(PP.Precio_primera)/COUNT(C.Cod_tercero) as Precio_primera,SUM(PP.Precio_testigo*PP.KG_Canales)/NULLIF(SUM(PP.KG_Canales),0) AS PrecioTestigo,SUM(PP.Precio_primera)/COUNT(C.Cod_tercero)-SUM(PP.Precio_testigo*PP.KG_Canales)/NULLIF(SUM(PP.KG_Canales),0) AS Diferencia"
+            ' Precio_primera and PrecioTestigo are both weighted by KG_Canales. Example: rows with
+            ' prices 2.0 and 3.0 and testigo 1.8 and 2.2, at 100 kg and 300 kg, give
+            ' (200+900)/400 = 2.75, (180+660)/400 = 2.1 and a difference of 0.65. NULLIF makes the
+            ' weighted values NULL when the kg total is zero, instead of dividing by zero.
+            Sql &= ",PP.COD_ARTIC_REFERENCIA AS ArtReferencia,SUM(PP.Precio_primera*PP.KG_Canales)/NULLIF(SUM(PP.KG_Canales),0) as Precio_primera,SUM(PP.Precio_testigo*PP.KG_Canales)/NULLIF(SUM(PP.KG_Canales),0) AS PrecioTestigo,SUM(PP.Precio_primera*PP.KG_Canales)/NULLIF(SUM(PP.KG_Canales),0)-SUM(PP.Precio_testigo*PP.KG_Canales)/NULLIF(SUM(PP.KG_Canales),0) AS Diferencia"
             Sql &= " FROM TB_PRECIOS_PRIMERA PP,TB_CABLIQ C,"
 
             Sql &= _ST.Core.Empresa.TablaTerceros & " T"
