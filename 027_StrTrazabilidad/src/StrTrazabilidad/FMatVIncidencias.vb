@@ -106,7 +106,7 @@ Class FMatVIncidencias
             End If
 
             ' An empty z_Incidencia means insert. Otherwise the row is found by the code the
-            ' dialog was opened with, and only the description, kilos and notes are rewritten.
+            ' dialog was opened with, and the code, description, kilos and notes are rewritten.
             If Me.z_Incidencia = "" Then
                 ' Insert
                 Sql = "INSERT INTO MV_Incidencias () VALUES ()"
@@ -120,7 +120,8 @@ Class FMatVIncidencias
             Else
                 ' Update
                 Sql = "UPDATE MV_Incidencias SET"
-                Sql = Sql & " Descripcion=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas(Me.TDescripcion.Text)
+                Sql = Sql & " Incidencia=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas(Me.TIncidencia.Text)
+                Sql = Sql & ",Descripcion=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas(Me.TDescripcion.Text)
                 Sql = Sql & ",NetoDecomisado=" & CType(_Sesion.Db, SL.__DB).SQL.A_Numero(Me.TNetoDecomisado.Text.A_Double)
                 Sql = Sql & ",Observacion=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas(Me.TObservacion.Text)
                 Sql = Sql & " WHERE " & StrTrazabilidad.StrT.Doc.MatV.Incidencias.DimeCondicion(Me.z_Id, Me.z_Linea, Me.z_Incidencia)
