@@ -65,6 +65,7 @@ Partial Public Class FMatVPartidaLinea
             ' positive.
             If z_Partida <= 0 Then
                 Close()
+                Exit Sub
             End If
 
             Call SW.Form.__Eventos.ColocarEventosSeleccionarF12(TFechaNacimiento)
