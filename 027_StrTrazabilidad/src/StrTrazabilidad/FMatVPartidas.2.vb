@@ -285,6 +285,9 @@ Partial Public Class FMatVPartidas
                                                         _Sesion.Db.EjecutarSql("UPDATE MV_PartidasLin SET EsMaquila=1 WHERE ID=" & IdDestino.ToString & " AND LINEA=" & LineaDestinoOp.ToString, False)
                                                     End If
 
+                                                Else
+                                                    P.NuevaLinea("** ERROR ** Error grabando la línea " & LineaDestinoOp & " de la partida de Galroria: " & IdOriginal)
+                                                    Error_CartelitoBien = True
                                                 End If
 
                                             Next
@@ -340,11 +343,11 @@ Partial Public Class FMatVPartidas
                 End If
 
                 ' The result list is shown only when tags were pasted and accepted.
+                P.NuevaLinea("")
+                P.NuevaLinea(contador.ToString & " GRABADAS")
                 P.ShowDialog()
+                P.Dispose()
             End If
-
-            P.NuevaLinea("")
-            P.NuevaLinea(contador.ToString & " GRABADAS")
 
             Exit Sub
 
