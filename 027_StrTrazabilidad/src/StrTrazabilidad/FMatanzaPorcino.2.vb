@@ -89,6 +89,7 @@ Partial Public Class FMatanzaPorcino
                 FDiv.ShowDialog()
                 If FDiv.Cancelado Then
                     DarMensaje("Cancelado")
+                    FDiv.Dispose()
                     Exit Sub
                 End If
             End If
@@ -505,10 +506,11 @@ Partial Public Class FMatanzaPorcino
 
             Sql = Sql & ",IMPORTE_BASE=" & _Sesion.Db.SQL.A_Numero(Importe)
             Sql = Sql & ",PORC_RETENCION=" & _Sesion.Db.SQL.A_Numero(PorcRetencion)
-            Cuota_Retencion = Format(PorcRetencion / 100 * ImporteBruto, Eur).A_Double
+            Cuota_Retencion = Format(PorcRetencion / 100 * Importe, Eur).A_Double
             Sql = Sql & ",RETENCION=" & _Sesion.Db.SQL.A_Numero(Cuota_Retencion)
             Sql = Sql & ",PORC_IVA=" & _Sesion.Db.SQL.A_Numero(PorcIva)
-            Sql = Sql & ",CUOTA_IVA=" & _Sesion.Db.SQL.A_Numero(Format(PorcIva / 100 * ImporteBruto, Eur).A_Double)
+            CuotaIva = Format(PorcIva / 100 * Importe, Eur).A_Double
+            Sql = Sql & ",CUOTA_IVA=" & _Sesion.Db.SQL.A_Numero(CuotaIva)
             Sql = Sql & ",PTE_PAGO=" & _Sesion.Db.SQL.A_Numero(Importe + CuotaIva - Cuota_Retencion)
             ' Base converted with both exchange factors returned by DimeCambioPTS for the chosen
             ' currency.
