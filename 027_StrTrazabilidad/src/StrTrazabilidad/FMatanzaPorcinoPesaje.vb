@@ -50,6 +50,7 @@ Public Class FMatanzaPorcinoPesaje
             ' The client exists only when the fatometer is enabled, which is exactly when this
             ' label is made visible.
             If LFatometer.Visible = True Then _ClienteTcpFatometer.Desconectar()
+            If _TcpActivado Then _Tcp.DetenerEscucha("")
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
@@ -306,7 +307,7 @@ Public Class FMatanzaPorcinoPesaje
             Else
                 Dim Vw As DataView = Ds.Tables(0).DefaultView
                 Vw.Sort = "Orden,Linea"
-                _DtMultiguia = Vw.Table
+                _DtMultiguia = Vw.ToTable
             End If
 
             LCont.Text = "0"
@@ -324,11 +325,12 @@ Public Class FMatanzaPorcinoPesaje
 
     ''' <summary>
     ''' Finds the guide covering carcass N by summing animals per guide. With guides of 10 and 15
-    ''' animals, carcasses 1–10 take the first and 11–25 the second. Beyond 25, or with a single
-    ''' guide, both labels stay empty. N = 0 just clears them.
+    ''' animals, carcasses 1–10 take the first and 11–25 the second. Beyond 25 both labels stay
+    ''' empty; without multi-guide data they keep the batch's own values. N = 0 just clears them.
     ''' </summary>
     Private Function ColocaGuiaExplotacion(ByVal N As Integer) As Boolean
         Try
+            If N <> 0 AndAlso (_DtMultiguia Is Nothing OrElse _DtMultiguia.Rows.Count = 0) Then Return True
             LGuia.Text = ""
             LExplotacion.Text = ""
             If N = 0 Then Return True
@@ -1109,7 +1111,7 @@ Public Class FMatanzaPorcinoPesaje
                                         ' UltimoTexto is Static, so it survives between calls. A
                                         ' second NP in a row does not take another record from the
                                         ' queue.
-                                        If UltimoTexto = "NP" Then
+                                        If UltimoTexto = "NP" OrElse _Cola.Count = 0 Then
                                             'duplicado
                                         Else
                                             'sacamos el dato de la cola
@@ -1222,7 +1224,7 @@ Public Class FMatanzaPorcinoPesaje
             If IsNumeric(LUltimoId.Text) Then
                 Dim Cod As String = LActualClasificacion.Text
                 If Util.StrInputBox("Cod. artículo:", Cod, False, False, "", False, False, False, False) Then
-                    Dim sql As String = "UPDATE TB_MAQUILA SET COD_ARTICULO=" & _Sesion.Db.SQL.PonComillas(Cod) & " WHERE ID=" & _Sesion.Db.SQL.PonComillas(LUltimoId.Text)
+                    Dim sql As String = "UPDATE " & _TablaMat & " SET COD_ARTICULO=" & _Sesion.Db.SQL.PonComillas(Cod) & " WHERE ID=" & _Sesion.Db.SQL.PonComillas(LUltimoId.Text)
                     _Sesion.Db.EjecutarSql(sql, False)
                     LActualClasificacion.Text = Cod
                 End If
@@ -1274,7 +1276,7 @@ Public Class FMatanzaPorcinoPesaje
                     Dim Peso As Double = Str
                     If Peso > 0 Then
                         Dim Sql As String
-                        Sql = "UPDATE TB_MAQUILA SET BRUTO=" & _Sesion.Db.SQL.A_Numero(Peso) & " WHERE ID=" & _Sesion.Db.SQL.PonComillas(LUltimoId.Text)
+                        Sql = "UPDATE " & _TablaMat & " SET BRUTO=" & _Sesion.Db.SQL.A_Numero(Peso) & " WHERE ID=" & _Sesion.Db.SQL.PonComillas(LUltimoId.Text)
                         _Sesion.Db.EjecutarSql(Sql, False)
                         ' Derived weights for the record are left to
                         ' ClMatanzaPorcino.ActualizarPesos after the gross changes.
@@ -1285,7 +1287,7 @@ Public Class FMatanzaPorcinoPesaje
             End If
 
         Catch ex As Exception
-
+            Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -1421,7 +1423,7 @@ Public Class FMatanzaPorcinoPesaje
                         Dim id_Long As Long = id
                         ' The last ID moves before the row is recorded, so a row that fails is not
                         ' picked up again.
-                        _BizerbaId = id_Long
+                        _BizerbaId = Math.Max(_BizerbaId, id_Long)
                         Dim Bruto As String = fila.Item("GD07").ToString
                         Dim Neto As String = fila.Item("GD01").ToString 'revisar
                         Dim Tara As String = fila.Item("GD02").ToString
@@ -1436,6 +1438,7 @@ Public Class FMatanzaPorcinoPesaje
                                 Util.DarMensaje("Partida " & Partida)
                             Else
                                 Util.DarMensaje("ERROR SEL. PARTIDA " & Partida)
+                                Continue For
                             End If
                         End If
                         CoTara.Text = Tara_decimal.ToString
