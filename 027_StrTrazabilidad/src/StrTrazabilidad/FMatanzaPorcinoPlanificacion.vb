@@ -464,7 +464,7 @@ Public Class FMatanzaPorcinoPlanificacion
                         Return Proveedor & "-" & sFecha & "-" & Linea.ToString
                     Else
                         Proveedor = ""
-                        MsgBox("Datos incorrectos:" & vbCrLf & "-Fecha " & sFecha & vbCrLf & "-Línea: " & Linea.ToString)
+                        MsgBox("Datos incorrectos:" & vbCrLf & "-Fecha " & sFecha & vbCrLf & "-Línea: " & Rw.Item(2).ToString)
                     End If
                 End If
             End If
