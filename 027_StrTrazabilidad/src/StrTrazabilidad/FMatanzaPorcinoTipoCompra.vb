@@ -99,6 +99,8 @@ Public Class FMatanzaPorcinoTipoCompra
                 If Me.TPDto.Text.A_Double = 0 Then
                     Me.TPDto.Text = Format(Me.DescuentoPP, "")
                 End If
+            Else
+                Me.TPDto.Text = Format(Me.DescuentoPP, "")
             End If
 
             Cursor.Current = Cursors.Default
