@@ -187,6 +187,7 @@ Public Class FOpDuplicarEtiquetas
                             ' The ID is cleared only on success; on failure it stays for a retry
                             ' and the message remains in LInfo.
                             Tid.Text = ""
+                            LInfo.Text = ""
                         Else
                             LInfo.Text = "Error obteniendo etiquetas"
                         End If
