@@ -256,10 +256,10 @@ Public Class FOpFoss
             LSSCC.Text = m_SSCCAgrupacion_NUE
         ElseIf ChLoteEtiPt.Checked Then
             ' + Etiqueta de Producto Terminado
-            GrabarProducto(False, True, Now, Lote, CDec(StrExtensiones.Extensiones.A_Double(LGrasaLote.Text)), StrExtensiones.Extensiones.A_Decimal(LPesoLote.Text), StrExtensiones.Extensiones.A_Integer(LNRegLote.Text), "", "")
+            If Lote <> "" Then GrabarProducto(False, True, Now, Lote, CDec(StrExtensiones.Extensiones.A_Double(LGrasaLote.Text)), StrExtensiones.Extensiones.A_Decimal(LPesoLote.Text), StrExtensiones.Extensiones.A_Integer(LNRegLote.Text), "", "")
         ElseIf ChLoteEtiPieza.Checked Then
             ' + Una etiqueta de PIEZA por cada linea de Lote
-            GrabarProducto(True, True, Now, Lote, CDec(StrExtensiones.Extensiones.A_Double(LGrasaLote.Text)), StrExtensiones.Extensiones.A_Decimal(LPesoLote.Text), StrExtensiones.Extensiones.A_Integer(LNRegLote.Text), "", "")
+            If Lote <> "" Then GrabarProducto(True, True, Now, Lote, CDec(StrExtensiones.Extensiones.A_Double(LGrasaLote.Text)), StrExtensiones.Extensiones.A_Decimal(LPesoLote.Text), StrExtensiones.Extensiones.A_Integer(LNRegLote.Text), "", "")
         End If
 
         ' Preparar para el nuevo lote
@@ -277,7 +277,7 @@ Public Class FOpFoss
         Try
             ' On the first call m_LoteActual is Nothing, which VB compares as "". So the first
             ' non-empty lote closes an empty lote; under the palet option that fetches the first
-            ' SSCC without printing a label.
+            ' SSCC without printing a label, and no product record is saved for it.
             If Lote <> m_LoteActual Then
                 CerrarLote(m_LoteActual) ' 04072023
             ElseIf CInt(Id) <= m_Id Then
@@ -305,6 +305,7 @@ Public Class FOpFoss
                 End If
                 LNObjetosExtranos.ForeColor = Color.Red
                 LNObjetosExtranos.Text = Format(CInt(LNObjetosExtranos.Text) + 1, "")
+                LUltimoObjetoExtrano.Text = "0"
             Else
                 LUltimoRegistro.ForeColor = Color.LightGreen
             End If
@@ -318,7 +319,7 @@ Public Class FOpFoss
             LNRegLote.Text = Format(CInt(LNRegLote.Text) + 1, "")
             LNRegTotal.Text = Format(CInt(LNRegTotal.Text) + 1, "")
 
-            If IsNumeric(LUltimoObjetoExtrano.Text) Then
+            If Not OE AndAlso IsNumeric(LUltimoObjetoExtrano.Text) Then
                 LUltimoObjetoExtrano.Text = Format(CInt(LUltimoObjetoExtrano.Text) + 1, "")
             End If
 
@@ -522,7 +523,7 @@ Public Class FOpFoss
         Try
             ' This changes only the lote passed by BCerrarLote. IncrementarLinea keeps its own
             ' lote for change detection, which this does not touch.
-            Dim NewLote = InputBox("Lote:", LLote.Text)
+            Dim NewLote = InputBox("Lote:", , LLote.Text)
             If NewLote <> "" Then
                 LLote.Text = NewLote
             End If
