@@ -97,6 +97,13 @@ Namespace StrTrazabilidad
                     End If
                 End If
 
+                ' An empty warehouse location stops the save before anything is written.
+                If CoDestino.Text = "Almacen" AndAlso SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleDestino) = "" Then
+                    LInfo.ForeColor = Color.Red
+                    LInfo.Text = "UBICACION INCORRECTA !!!!"
+                    Return ""
+                End If
+
                 Dim IdOrigen As String = ""
                 If ChPreguntarNumeroAnimal.Checked Then
                     ' The channel number is asked for only when none is set yet. It is reset to
@@ -363,7 +370,7 @@ Namespace StrTrazabilidad
                 Dim TablaPiezas As String
 
                 ' An empty warehouse location stops the save before the new element is written.
-                ' The transformation entry and the deletions above have already run at that point.
+                ' It is also checked earlier, before the transformation entry and the deletions above.
                 If CoDestino.Text = "Almacen" Then
                     CodAlmacen = SW.Form.Control.Combo.CodigoSeleccionado(CoDetalleDestino)
                     If CodAlmacen = "" Then
@@ -590,9 +597,9 @@ Namespace StrTrazabilidad
                     Dim PreguntaCopias As Boolean
 
                     ' Copies are asked for when the checkbox is hidden, or when it is visible and
-                    ' unchecked.
+                    ' checked.
                     If ChPreguntarNumeroEtiquetas.Visible Then
-                        PreguntaCopias = Not ChPreguntarNumeroEtiquetas.Checked
+                        PreguntaCopias = ChPreguntarNumeroEtiquetas.Checked
                     Else
                         PreguntaCopias = True
                     End If
