@@ -283,6 +283,7 @@ Partial Friend Class FOpPesaje
                     Next
 
                 End If
+                Return True
             Else
                 If ChEtiTotalesDespiece.Checked Then
                     Return SacaEtiquetaCaja(SSCC, Despiece)
@@ -408,6 +409,7 @@ Partial Friend Class FOpPesaje
                     If _ST.Core.ParametroConfiguracion("PT_PregTaraCero").A_Boolean Then
                         If Not Visor1.WinPantallaPreguntaTara Then
                             Util.DarMensaje("Cancelado")
+                            Return False
                         End If
                     End If
                 End If
@@ -549,10 +551,11 @@ Partial Friend Class FOpPesaje
                             Catch ex As Exception
                             End Try
                         ' Errors in Grabar are shown here and not passed on. The pass is counted
-                        ' whatever Grabar returns.
+                        ' only when Grabar returns an id.
                         Case TiposOperacion.Piezas
+                            Dim IdEt As String = ""
                             Try
-                                Grabar(Fecha, CodArt)
+                                IdEt = Grabar(Fecha, CodArt)
                             Catch ex As Exception
                                 Util.MostrarError(ex)
                             End Try
@@ -564,7 +567,9 @@ Partial Friend Class FOpPesaje
                                 NombreTabla = "ELEM_PIEZAS"
                             End If
 
-                            NReg = NReg + 1
+                            If IdEt <> "" Then
+                                NReg = NReg + 1
+                            End If
 
 
                         Case TiposOperacion.Deposito
