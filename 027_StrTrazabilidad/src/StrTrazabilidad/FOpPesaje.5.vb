@@ -162,6 +162,7 @@ Partial Friend Class FOpPesaje
             End Select
             ToolTip1.SetToolTip(LLDestino, CoDestino.Text)
         Catch ex As Exception
+            MostrarError(ex, "")
         End Try
     End Sub
 
