@@ -165,7 +165,8 @@ Partial Friend Class FOpPesaje
             End If
         Catch ex As Exception
 
-            ' Any error returns "" with no message, which callers see as no label.
+            ' Any error is shown and returns "", which callers see as no label.
+            MostrarError(ex)
             Return ""
         End Try
     End Function
