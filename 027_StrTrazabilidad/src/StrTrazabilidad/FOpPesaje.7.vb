@@ -130,8 +130,6 @@ Partial Friend Class FOpPesaje
                                 If PesoNeto <> 0 Then
                                     _LaEtiquetaDePiezaLlevaPeso = True
                                 End If
-                                PulsarGrabar(False)
-
                                 ' CJ registers take the count as boxes. All other register types
                                 ' take it as units.
                                 If Visor1.Logistica.TipoRegistro = TiposRegistros.tiposRegistro.CJ Then
@@ -139,6 +137,8 @@ Partial Friend Class FOpPesaje
                                 Else
                                     Visor1.Logistica.NumeroUnidadesDato = CInt(NumBultos)
                                 End If
+
+                                PulsarGrabar(False)
                             End If
 
                             Leido = True
