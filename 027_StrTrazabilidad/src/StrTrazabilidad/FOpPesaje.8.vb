@@ -50,7 +50,15 @@ Namespace StrTrazabilidad
 
         Private Sub BGrupo_Click(sender As Object, e As EventArgs)
             Try
-                TipoGrupoArticulos = _ST.Core.Empresa.Articulos.WinPantallaSeleccionarTipoGrupo()
+                Dim s As String = _ST.Core.Empresa.Articulos.WinPantallaSeleccionarTipoGrupo()
+                If s <> "" Then
+                    TipoGrupoArticulos = s
+                    _grupoArticulos = ""
+                    s = _ST.Core.Empresa.Articulos.Grupos.WinPantallaSeleccionarTactil(Nothing, "TipoGrupo=" & TipoGrupoArticulos.SQL_EntreComillas(), "", "{CampoCodigo}", "Grupo,Nombre")
+                    If s <> "" Then _grupoArticulos = s
+
+                    RellenaArticulos()
+                End If
             Catch ex As Exception
                 SW.Util.MostrarError(ex)
             End Try
