@@ -133,7 +133,7 @@ Public Class FParte
                         End If
                         ' This default counts 7 days from the fileteado answer, not from despiece.
                         ' For despiece day D the defaults are fileteado D+3 and caducidad D+10.
-                        ad = InputBox("Fecha CADUCIDAD:", , Format(DateValue(ad).AddDays(+7), "d"))
+                        ad = InputBox("Fecha CADUCIDAD:", , If(IsDate(ad), Format(DateValue(ad).AddDays(+7), "d"), ""))
                         If IsDate(ad) Then
                             sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA_CADUCIDAD", _Sesion.Db.SQL.A_Fecha(CDate(ad), False), False)
                         End If
@@ -153,6 +153,7 @@ Public Class FParte
                     MsgBox("NO SE GRABO EL REGISTRO")
                     Codigo = ""
                     Close()
+                    Exit Sub
                 End If
             End If
 
@@ -175,8 +176,15 @@ Public Class FParte
             If Lista = 0 Then Pts = LV_0 Else Pts = LV_1
             If Pts.SelectedItems.Count > 0 Then
                 If MsgBox("¿Borro las líneas seleccionadas?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    Dim Lineas As New System.Collections.Generic.List(Of Integer)
                     For Each oListViewItem As ListViewItem In Pts.SelectedItems
-                        If BorrarLineaParte(Lista, Codigo, oListViewItem.Text.A_Integer, False) Then
+                        Lineas.Add(oListViewItem.Text.A_Integer)
+                    Next
+                    ' Highest line first, so renumbering only moves lines already handled.
+                    Lineas.Sort()
+                    Lineas.Reverse()
+                    For Each LineaBorrar As Integer In Lineas
+                        If BorrarLineaParte(Lista, Codigo, LineaBorrar, False) Then
                             Borradas += 1
                         End If
                     Next
@@ -604,7 +612,7 @@ Public Class FParte
                 Comienzo = s.A_Integer
                 linea = InputBox("Nuevo orden:", , s)
                 Nueva = linea.A_Integer
-                If Nueva >= 0 And Nueva <> Comienzo And Nueva <= Pts.Items.Count - 1 Then
+                If Nueva >= 1 And Nueva <> Comienzo And Nueva <= Pts.Items.Count Then
 
                     If Index = 0 Then
                         Tabla = "TB_PARTES_MP"
@@ -655,15 +663,21 @@ Public Class FParte
         Try
             If Index = 0 Then                               'MATERIAS PRIMAS
                 Select Case Columna
-                    Case 2 : Orden(Index) = "CODIGO"
-                    Case 3 : Orden(Index) = "ARTICULO"
+                    Case 1 : Orden(Index) = "CODIGO"
+                    Case 2 : Orden(Index) = "ARTICULO"
+                    Case Else : Orden(Index) = "LINEA"
+                End Select
+            ElseIf UCase(LTipo.Text) = "FILETEADO" Then     'PRODUCTO TERMINADO, fileteado layout (no box code column)
+                Select Case Columna
+                    Case 1 : Orden(Index) = "COD_PIEZAS"
+                    Case 2 : Orden(Index) = "ARTICULO"
                     Case Else : Orden(Index) = "LINEA"
                 End Select
             Else                                            'PRODUCTO TERMINADO
                 Select Case Columna
-                    Case 2 : Orden(Index) = "COD_PIEZAS"
-                    Case 3 : Orden(Index) = "COD_CAJAS"
-                    Case 4 : Orden(Index) = "ARTICULO"
+                    Case 1 : Orden(Index) = "COD_PIEZAS"
+                    Case 2 : Orden(Index) = "COD_CAJAS"
+                    Case 3 : Orden(Index) = "ARTICULO"
                     Case Else : Orden(Index) = "LINEA"
                 End Select
             End If
