@@ -202,6 +202,7 @@ Public Class FPartes
                 MsgBox("Error borrando parte:" & Parte)
             End If
         Catch ex As Exception
+            _Sesion.Db.Transaccion("R")
             Call Util.MostrarError(ex)
         End Try
     End Function
@@ -388,6 +389,7 @@ Public Class FPartes
                 Util.DarMensaje("OK")
             End If
         Catch ex As Exception
+            Call Util.MostrarError(ex)
         End Try
     End Sub
 
