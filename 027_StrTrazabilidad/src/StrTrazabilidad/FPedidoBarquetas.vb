@@ -102,6 +102,7 @@ Public Class FPedidoBarquetas
 
     Private Sub TCliente_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TCliente.TextChanged
         LCliente.Text = ""
+        LCentro.Text = ""
     End Sub
 
     Private Sub TCliente_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TCliente.KeyDown
@@ -588,6 +589,7 @@ Public Class FPedidoBarquetas
         Try
             If LV.SelectedItems.Count > 0 Then
                 LV.Items.Remove(LV.SelectedItems(0))
+                LLinea.Text = ""
             End If
 
             Dim L As Integer
@@ -830,6 +832,11 @@ Public Class FPedidoBarquetas
                         End If
                 End Select
             Next
+
+            If NLineas = 0 Then
+                MsgBox("No hay referencias")
+                Exit Sub
+            End If
 
             Me.TFechaPedido.Text = Format(FPedido, "d")
             Me.TFechaEntrega.Text = Format(FEntrega, "d")
