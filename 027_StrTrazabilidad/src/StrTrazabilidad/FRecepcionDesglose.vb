@@ -348,7 +348,7 @@ Public Class FRecepcionDesglose
                             ' 25,000 shown and 4,500 saved leaves 20,500.
                             If Not LV.FocusedItem Is Nothing Then
                                 LV.FocusedItem.SubItems(2).Text = Format(
-                                    LV.FocusedItem.SubItems(2).Text.A_Double - Peso,
+                                    LV.FocusedItem.SubItems(2).Text.A_Double - Peso * TV,
                                                                      _ST.Core.FormatoPeso)
                             End If
                         End If
