@@ -65,8 +65,9 @@ Friend Class FRecepcionar
                 Case Keys.F4
                     Select Case TabC.SelectedIndex
                         Case 0
-                            ' F4 switches the mode only on the origin tab.
-                            If RaPedidoPrevio.Checked = True Then
+                            ' F4 switches the mode only on the origin tab, and not while the mode is locked.
+                            If Not RaNoHayPedidoPrevio.Enabled Then
+                            ElseIf RaPedidoPrevio.Checked = True Then
                                 RaNoHayPedidoPrevio.Checked = True
                             Else
                                 RaPedidoPrevio.Checked = True
@@ -311,7 +312,7 @@ Friend Class FRecepcionar
                         Select Case CoPartida.Text
                             Case "(Nueva partida)"
                                 _PartidaT = ClPartidaT.Nueva()
-                                If _PartidaT <> "" Then CoPartida.Text = _PartidaT
+                                If _PartidaT <> "" Then CoPartida.Text = _PartidaT Else Exit Sub
 
                             Case Else
                                 _PartidaT = CoPartida.Text
@@ -543,6 +544,7 @@ Friend Class FRecepcionar
         Dim codProveedor As String = ""
         Dim codCentro As String = ""
         Dim codTipoProveedor As String = ""
+        Dim pedidoCerrado As Boolean = False
 
         Try
 
@@ -602,6 +604,7 @@ Friend Class FRecepcionar
                 Else
                     LPedidoProveedor.ForeColor = System.Drawing.Color.Red
                     LPedidoProveedor.Text = "El pedido " & dso(0).ToString & " ya está recepcionado"
+                    pedidoCerrado = True
                 End If
             End If
 
@@ -620,7 +623,7 @@ Friend Class FRecepcionar
                 If String.IsNullOrWhiteSpace(codigo) Then
                     LPedidoProveedor.ForeColor = System.Drawing.Color.Red
                     LPedidoProveedor.Text = "Seleccione el pedido de compra...."
-                Else
+                ElseIf Not pedidoCerrado Then
                     LPedidoProveedor.ForeColor = System.Drawing.Color.DarkBlue
                     LPedidoProveedor.Text = codigo
                 End If
@@ -779,8 +782,9 @@ Friend Class FRecepcionar
 
     Private Sub LPedidoProveedor_Click(sender As Object, e As EventArgs) Handles LPedidoProveedor.Click
         Try
-            ' Opens the editor only when the label holds an order code.
-            If InStr(LPedidoProveedor.Text, "~") > 0 Then
+            ' Opens the editor only when the label holds an order code (shown in blue); the red
+            ' refusal of a received order also names it.
+            If InStr(LPedidoProveedor.Text, "~") > 0 AndAlso LPedidoProveedor.ForeColor = System.Drawing.Color.DarkBlue Then
                 Dim cod As String
                 cod = LPedidoProveedor.Text
                 If cod <> "" Then StrT.Doc.AlbC.PantallaEditar(cod)
