@@ -95,6 +95,9 @@ Public Class FReclasificacion
             _ClasificadorModBusTCP = New StrT.Utilidades.__ClasificadorModBus()
             VaciarId()
         Catch ex As Exception
+            MostrarError(ex, "")
+            Me.DialogResult = DialogResult.Cancel
+            Me.Close()
         End Try
     End Sub
 
