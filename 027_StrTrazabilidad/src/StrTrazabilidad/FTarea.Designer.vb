@@ -400,6 +400,7 @@ Partial Class FTarea
 		Me.TDescripcion.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.TDescripcion.Location = New System.Drawing.Point(8, 92)
 		Me.TDescripcion.MaxLength = 0
+		Me.TDescripcion.Multiline = True
 		Me.TDescripcion.Name = "TDescripcion"
 		Me.TDescripcion.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.TDescripcion.Size = New System.Drawing.Size(453, 104)
