@@ -16,12 +16,16 @@ Friend Class FTarea
 
 
     ''' <summary>
-    ''' The form closes whatever GrabarTarea returns. Any error has already been shown by its catch
-    ''' block.
+    ''' The form closes only when GrabarTarea returns True; otherwise it stays open with IdTarea
+    ''' restored so the save can be retried. Any error has already been shown by its catch block.
     ''' </summary>
     Private Sub BAceptar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BAceptar.Click
-        GrabarTarea()
-        Me.Close()
+        Dim idAnterior As String = IdTarea
+        If GrabarTarea() Then
+            Me.Close()
+        Else
+            IdTarea = idAnterior
+        End If
     End Sub
 
     Private Sub BCancelar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BCancelar.Click
