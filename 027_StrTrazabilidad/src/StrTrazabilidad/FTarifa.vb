@@ -119,8 +119,8 @@ Public Class FTarifa
 
             If (z_Tarifa = "") Then ' Nuevo
                 If (Not _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TARIFAS_NUEVO")) Then Return False
-                If (_ST.Core.Empresa.Tarifas.DimeNombreTarifa(TTarifa.Text) <> "") Then
-                    LInfo.Text = "YA EXISTE LA TARIFA: " & TTarifa.Text
+                If (_ST.Core.Empresa.Tarifas.DimeNombreTarifa(Tarifa) <> "") Then
+                    LInfo.Text = "YA EXISTE LA TARIFA: " & Tarifa
                     Return False
                 End If
 
