@@ -190,7 +190,7 @@ Partial Public Class FTarifas
                 RellenaLvTarifas()
             End If
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex)
         End Try
     End Sub
 
@@ -226,6 +226,7 @@ Partial Public Class FTarifas
 
             FLM.NuevaLinea("Precio final: " & dPrecio.ToString)
             FLM.ShowDialog()
+            FLM.Dispose()
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try
