@@ -129,7 +129,6 @@ Public Class FTarifasIncrementos
                         ' returns a positive result. It is matched by company, price list, item
                         ' and ORDEN, so the ORDEN read from the row must identify that one line.
                         If _Sesion.Db.EjecutarSql("UPDATE TB_TARIFA_LIN SET FECHA_BAJA=" & _Sesion.db.SQl.A_Fecha(dtFecha, False) & " WHERE EMPRESA=" & _Sesion.Db.SQL.PonComillas(_ST.Core.Sistema.Empresa.Codigo) & " AND TARIFA=" & _Sesion.Db.SQL.PonComillas(sTarifa1) & " AND ARTICULO=" & _Sesion.Db.SQL.PonComillas(sArticulo1) & " AND ORDEN=" & iOrden, False) Then iTodo += 1
-                        iTodo += 1
                     End If
                 Next
                 MsgBox(iTodo & " PRECIOS ACTUALIZADOS")
