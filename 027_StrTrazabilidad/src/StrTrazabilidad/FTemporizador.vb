@@ -110,7 +110,7 @@ Public Class FTemporizador
                     End If
                 Next
             End If
-            dt.Dispose()
+            If dt IsNot Nothing Then dt.Dispose()
         Catch ex As Exception
             MsgBox("Error cargando tareas:" & ex.ToString())
         End Try
@@ -298,7 +298,7 @@ Public Class FTemporizador
                 NuevoLog(nRegs & " Registros VIDEOJET")
             End If
         Catch ex As Exception
-
+            NuevoLog(ex.ToString, True)
         End Try
 
     End Function
@@ -392,6 +392,7 @@ Public Class FTemporizador
                                 q = "UPDATE ELEM_RECEPCION SET Contador=IdContainer,IdContainer=-1"
                                 q += " WHERE FECHACREA<=" & _ST.Core.dbE.SQL.A_Fecha(DateAdd(DateInterval.Minute, -CInt(min), Now), True)
                                 q += " AND IdContainer>0"
+                                n = _Sesion.Db.EjecutarSql(q, False)
                                 If n > 0 Then
                                     NuevoLog(n & " IdContainer cancelados")
                                 End If
