@@ -387,11 +387,11 @@ Partial Friend Class FTercerosLista
             ' A path that no longer exists ends the import silently.
             If Not IO.File.Exists(Archivo) Then Exit Sub
 
-            Dim F As New FListaMensajes
+            Using F As New FListaMensajes
             ' The log starts with a timestamp and the file name.
             F.NuevaLinea(Format(Now, "G") & " Importando " & Archivo)
-            ' The file is decoded as UTF-7.
-            Dim TextoDoc As String = IO.File.ReadAllText(Archivo, System.Text.Encoding.UTF7)
+            ' The file is decoded as UTF-8.
+            Dim TextoDoc As String = IO.File.ReadAllText(Archivo, System.Text.Encoding.UTF8)
             ' CRLF is folded to LF before splitting, so lines keep no trailing CR and files with
             ' bare LF endings split the same way.
             TextoDoc = TextoDoc.Replace(vbCrLf, vbLf)
@@ -411,8 +411,7 @@ Partial Friend Class FTercerosLista
 
             For Each Linea As String In Lineas
                 ' Lines of 20 characters or fewer are skipped. The E2KNA1M005 branch reads up to
-                ' column 750, so a shorter segment line throws, and the outer Catch ends the whole
-                ' import. Customers already saved stay saved, and the message list is never shown.
+                ' column 750, so a shorter segment line is padded with blanks to that length.
                 If Linea.Length > 20 Then
                     ' Segment names are compared as 10-character fields padded with spaces, so
                     ' shorter names must keep their trailing blanks.
@@ -445,6 +444,7 @@ Partial Friend Class FTercerosLista
                         ' several E2KNA1M005 segments, the last one wins.
                         Case "E2KNA1M005"
                             'Datos principales del cliente
+                            Linea = Linea.PadRight(750)
                             Ean = Linea.Substring(37, 12).Trim
                             CodTercero = Linea.Substring(66, 10).Trim
                             Pais = Linea.Substring(216, 4).Trim
@@ -488,6 +488,7 @@ Partial Friend Class FTercerosLista
             End If
             ' The log is shown only once every line has been processed.
             F.ShowDialog()
+            End Using
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
