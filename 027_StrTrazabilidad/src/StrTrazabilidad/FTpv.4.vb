@@ -124,7 +124,7 @@ Partial Public Class FTpv
                                 ' rely on the same rule.
                                 _DtLineas.Rows(NumLinea - 1)("Cantidad") = NuevaCantidad
                                 LineaCalcular(NumLinea)
-                                x = Linea + 1
+                                x = NumLinea
                                 Hecho = True
                                 Exit For
                             End If
@@ -307,10 +307,9 @@ Partial Public Class FTpv
                 Beep()
                 Beep()
                 If StrTrazabilidad.StrT.Datos.Articulos.PantallaNuevoArticuloTpv(LTipoTercero.Text, wRef) Then
-                    ' The retry receives the 12-character Ref, so the line it adds and its stock
-                    ' lookup use that shorter code rather than the full scan. CalcularPeso is also
-                    ' reset to False.
-                    Return RegPluImporte(Ref, Uds, "", "", False)
+                    ' The retry receives the full scanned code, so the line it adds and its stock
+                    ' lookup use the whole EAN. CalcularPeso is also reset to False.
+                    Return RegPluImporte(wRef, Uds, "", "", False)
                 Else
                     Return False
                 End If
@@ -492,7 +491,7 @@ Partial Public Class FTpv
                             If _TPV_MoverAlmacenPT Then
                                 For I As Integer = 1 To CInt(Uds)
                                     '10/06/21 SACAR UNICAMENTE DE TIENDA
-                                    If EsPT Then
+                                    If Not EsPT Then
                                         Dim ord As String = "SELECT ID FROM " & ST.Core.Empresa.TablaPT &
                                                 " WHERE COD_ARTICULO='" & wCodArticulo & "' AND COD_UBICACION='TIENDA' AND FECHA_VENTA IS NULL ORDER BY FECHA,ID"
                                         Dim wIdPt As String = Sesion.Db.DimeValorCampo(ord)
