@@ -265,6 +265,8 @@ Partial Public Class FTpv
 
                 Dim CodigoAlbaran As String
                 CodigoAlbaran = GrabarTicketAlbaran()
+                ' With no delivery note code nothing is imported, charged or printed.
+                If CodigoAlbaran = "" Then Exit Function
                 ' GrabarTicketAlbaran saves and closes its own delivery note, moves the
                 ' ELEM_RECEPCION rows and clears _TPV_Ticket. Its lines are then imported into
                 ' this invoice one per line, so the invoice gets no lines of its own here.
