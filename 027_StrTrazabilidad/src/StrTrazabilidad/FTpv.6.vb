@@ -51,7 +51,7 @@ Partial Public Class FTpv
                 Dim CodTipoIva, ArticuloTicketProd As String
                 CodTipoIva = campos(2).ToString
                 Dim LibreServicio, LlevaImporte, TicketMostradorArt As Boolean
-                LibreServicio = _Sesion.Db.A_Boolean(campos(4))
+                LibreServicio = _Sesion.Db.A_Boolean(campos(3))
                 LlevaImporte = _Sesion.Db.A_Boolean(campos(1))
                 TicketMostradorArt = _Sesion.Db.A_Boolean(campos(0))
                 Dim LlevaTicket As Boolean
@@ -226,6 +226,8 @@ Partial Public Class FTpv
             Dim pn As String
             pn = UltimaFra
             If pn = "" Then Exit Sub
+            ' The last invoice must be the one on screen, as the reversal books what is shown.
+            If LFactura.Text <> pn Then MsgBox("No disponible en este momento.") : Exit Sub
 
             Dim w1 As String = "", w2 As String = ""
             If Not _ST.Core.ClaveAdministradorOK(w1, w2) Then Exit Sub
