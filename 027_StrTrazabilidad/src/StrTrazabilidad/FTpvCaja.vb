@@ -20,6 +20,7 @@ Public Class FTpvCaja
         Try
 
             LInfo.Text = ""
+            LTotal.Text = ""
             LV.Items.Clear()
 
             Return True
