@@ -73,9 +73,9 @@ Namespace StrTrazabilidad
                 End If
 
                 Dim nSaldo As Double = sTexto.A_Double
-                ' Compares against the formatted balance text shown in the list, not the stored
+                ' Compares against the balance formatted as shown in the list, not the stored
                 ' value, so it only matches as closely as the currency format shows.
-                Dim nSaldoActual As Double = LV.FocusedItem.SubItems(2).Text.A_Double
+                Dim nSaldoActual As Double = Format(StrT.Doc.Fra.Caja.DimeSaldo(sCaja), _ST.Core.Empresa.FormatoMoneda).A_Double
                 ' Example: listed 150, counted 120 gives 30, which is posted below as -30.
                 Dim nDiferencia As Double = nSaldoActual - nSaldo ' + = debemos dinero ; - = nos deben dinero
                 ' When the count matches the listed balance, no movement is posted.
@@ -127,6 +127,7 @@ Namespace StrTrazabilidad
         Private Sub BRegistro_Click(sender As Object, e As EventArgs) Handles BRegistro.Click
             Dim F As New FTraspasoCajas
             F.ShowDialog()
+            F.Dispose()
         End Sub
 
         Private Sub MeCajas_Click(sender As Object, e As EventArgs) Handles MeCajas.Click
