@@ -307,18 +307,18 @@ Public Class FTraspasos
                         ' The empty column and value lists are filled field by field by
                         ' CalculaCadenaInsert.
                         SSQL = "INSERT INTO " & TablDst & " () VALUES ()"
-                        CalculaCadenaInsert(DbDestino, SSQL, TTrasp, I, 1, DT2, TablDst)
+                        Dim InsOk As Boolean = CalculaCadenaInsert(DbDestino, SSQL, TTrasp, I, 1, DT2, TablDst)
                         For k = 2 To TTrasp(I).NSql
                             Dim Sel = DbOrigen.DataTable(TTrasp(I).iSQL(k), Nothing, "Table", False)
                             If Sel IsNot Nothing Then
                                 ' Needs at least one row. An empty result raises, and this table
                                 ' then returns False.
-                                CalculaCadenaInsert(DbDestino, SSQL, TTrasp, I, k, Sel.Rows(0), TablDst)
+                                If Not CalculaCadenaInsert(DbDestino, SSQL, TTrasp, I, k, Sel.Rows(0), TablDst) Then InsOk = False
                             Else
 
                             End If
                         Next
-                        If DbDestino.EjecutarSql(SSQL, False) Then
+                        If InsOk AndAlso DbDestino.EjecutarSql(SSQL, False) Then
                         Else
                             ' A failed row does not stop the remaining rows. The table still
                             ' reports failure at the end.
@@ -357,7 +357,7 @@ Public Class FTraspasos
                 ' matches the size of Mfost and Me2 (index 1..30).
                 Do While Sust <> ""
                     Nm += 1
-                    If Nm > 30 Then MsgBox("Demasiadas sustituciones") : Exit Do
+                    If Nm > 30 Then Nm = 30 : MsgBox("Demasiadas sustituciones") : Exit Do
                     Me1 = VCad(Sust, ";")
                     Mfocr = VCad(Me1, "~")
                     Mfost(Nm) = Mfocr
@@ -404,6 +404,7 @@ Public Class FTraspasos
                     End Select
                 End If
             Next
+            Return True
         Catch ex As Exception : MostrarError(ex, "")
         End Try
     End Function
