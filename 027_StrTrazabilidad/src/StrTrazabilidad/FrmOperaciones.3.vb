@@ -43,7 +43,7 @@ Partial Public Class FrmOperaciones
             ' The process is chosen before ActivaControles runs, so the labels and buttons reflect
             ' it. If it is still empty, the "(No hay proceso)" branch applies.
             If _core.Proceso = "" Then
-                _core.Empresa.Produccion.Procesos.SeleccionarProceso()
+                _core.Proceso = _core.Empresa.Produccion.Procesos.SeleccionarProceso()
             End If
 
             If _core.Empresa.UsarPartesProduccion Then
