@@ -143,6 +143,7 @@ Partial Public Class FrmOperaciones
             ' to the constructor differs.
             Dim f As New XF_Devolucion(XF_Devolucion.TiposDevoluciones.AlbC)
             f.ShowDialog()
+            f.Dispose()
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
@@ -152,6 +153,7 @@ Partial Public Class FrmOperaciones
         Try
             Dim f As New XF_Devolucion(XF_Devolucion.TiposDevoluciones.AlbVDeposito)
             f.ShowDialog()
+            f.Dispose()
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
@@ -165,6 +167,7 @@ Partial Public Class FrmOperaciones
 
             Dim _f As New StrProduccion.FEntradaTransformacion(_ST.StrProduccion)
             _f.ShowDialog()
+            _f.Dispose()
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
@@ -317,6 +320,7 @@ Partial Public Class FrmOperaciones
         Try
             Dim FO As New FOpDuplicarEtiquetas
             FO.ShowDialog()
+            FO.Dispose()
 
         Catch ex As Exception
             Util.MostrarError(ex, "")
@@ -333,6 +337,7 @@ Partial Public Class FrmOperaciones
             ' The scale viewer opens modally on the current core.
             Dim _frm As New CalriRia.FrmVisor(_ST.Core)
             _frm.ShowDialog()
+            _frm.Dispose()
 
         Catch ex As Exception
             Util.MostrarError(ex, "")
@@ -358,7 +363,7 @@ Partial Public Class FrmOperaciones
         Try
             ' OrElse reads the combo only when the transformation type is not "AUX". Either "AUX"
             ' case raises an error that the Catch below turns into a message.
-            If _core.TipoTransformacion = "AUX" OrElse CoDesMpDefecto.EditValue.ToString = "AUX" Then Throw New Exception("No implementado")
+            If _core.TipoTransformacion = "AUX" OrElse Convert.ToString(CoDesMpDefecto.EditValue) = "AUX" Then Throw New Exception("No implementado")
 
             ' Index 0 opens partial (channel) entry, 1 opens complete entry and 2 opens pallet
             ' entry. The same calls sit behind BMP_Parcial, BMP_Completo and BMP_Palets.
