@@ -146,6 +146,7 @@ Friend Class __MRP
             Return False
         Finally
             fLog.ShowDialog()
+            fLog.Dispose()
             If barraProgreso IsNot Nothing Then
                 barraProgreso.Visibility = BarItemVisibility.Never
                 barraProgreso.Refresh()
@@ -320,11 +321,11 @@ Friend Class __MrpLin
                         Dim tipoMov As __MrpMov.tiposMov
                         Select Case TipoLinea
                             Case "IN"
-                                cantidad = dr("Cant_IN")
+                                cantidad = _DB.A_Decimal(dr("Cant_IN"))
                                 ud = dr("Ud_IN").ToString()
                                 tipoMov = __MrpMov.tiposMov.Consumo
                             Case "OUT"
-                                cantidad = dr("Cant_OUT")
+                                cantidad = _DB.A_Decimal(dr("Cant_OUT"))
                                 ud = dr("Ud_OUT").ToString()
                                 tipoMov = __MrpMov.tiposMov.Produccion
 
