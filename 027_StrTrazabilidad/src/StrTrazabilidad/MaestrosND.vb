@@ -34,7 +34,9 @@ Friend Class __DepProcesos
         Dim Sql As String = "DELETE FROM TB_DEPO_ELEM_PROC WHERE ID=" & _Sesion.Db.SQL.PonComillas(Id)
         If _Sesion.Db.EjecutarSql(Sql) Then
             SW.Util.DarMensaje("Procesos borrados" & vbCrLf & Id)
+            Return True
         End If
+        Return False
 
     End Function
 
