@@ -55,7 +55,7 @@ Module ModCombos
                     ITEMS = {"", "Recepcion", "Transformacion"}
                 End If
             End If
-            ClXtraEditors.ComboBoxEdit.ComboRellenar(Combo, ITEMS)
+            Return ClXtraEditors.ComboBoxEdit.ComboRellenar(Combo, ITEMS)
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try
@@ -109,6 +109,7 @@ Module ModCombos
             If EtapaPredefinida <> "" Then
                 If SW.Form.Control.Combo.Situar(ComboEtapas, EtapaPredefinida) Then
                     ComboEtapas.Enabled = False
+                    Return True
                 End If
             End If
         Catch ex As Exception
@@ -144,6 +145,7 @@ Module ModCombos
             If Not dt Is Nothing Then
                 For Each dr As DataRow In dt.Rows
                     n += 1
+                    If n > UBound(Ud) Then ReDim Preserve Ud(n)
                     Ud(n) = dr(1).ToString()
                     Combo.Items.Add(dr(0).ToString())
                 Next
