@@ -6,7 +6,7 @@ Module ModExportacionTexto
 
     Public Function ExportarAArchivoTexto(ByRef Tipo As String, ByRef Filtro As String, Optional ByRef FormatoDado As String = "", Optional ByRef NumeroArchivo As Integer = 0) As Boolean
         Dim Sql As String = "", Campos As String = "", SDestArchivo As String = "", Tablas As String = "", Relacion As String = "", OrdenCampos As String, CamposIndice As String = ""
-        Dim Longitudes As String, Alineaciones As String, rslt As MsgBoxResult, NumTotal As Integer = 0
+        Dim Longitudes As String, Alineaciones As String, rslt As MsgBoxResult, NumTotal As Integer = 0, NumArchivoAbierto As Integer = 0
         Dim ncmp As Integer : Dim SepCmp As String = "", SepDec As String = "", AccOk As String, Subseccion As String, Condicion As String
         Try
             Dim Formato As String
@@ -89,6 +89,7 @@ Module ModExportacionTexto
                         Else
                             NumArchivo = FreeFile()
                             FileOpen(NumArchivo, SDestArchivo, OpenMode.Output)
+                            NumArchivoAbierto = NumArchivo
                         End If
                         For Each Fila As DataRow In dt1.Rows
                             Longitudes = dr(6).ToString() : Alineaciones = dr(7).ToString()
@@ -146,20 +147,20 @@ Module ModExportacionTexto
                                 End If
                                 If Subseccion <> "" Then
                                     Formato = ""
-                                    ExportarAArchivoTexto(Formato, w, Subseccion, NumArchivo)
+                                    kk = Not ExportarAArchivoTexto(Formato, w, Subseccion, NumArchivo)
                                 End If
-                                If AccOk <> "" Then
+                                If AccOk <> "" And Not kk Then
                                     If _Sesion.Db.EjecutarSql(AccOk & " WHERE " & w) <> 0 Then
                                         NumTotal += 1
                                     Else
                                         MsgBox("Fallo ejecutando: " & AccOk & " WHERE " & w)
                                     End If
-                                Else
+                                ElseIf Not kk Then
                                     NumTotal += 1
                                 End If
                             End If
                         Next
-                        If NumeroArchivo = 0 Then FileClose(NumArchivo)
+                        If NumeroArchivo = 0 Then FileClose(NumArchivo) : NumArchivoAbierto = 0
                     End If
                 End If
             Else
@@ -182,6 +183,7 @@ Module ModExportacionTexto
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             MsgBox(ex.ToString() & vbCrLf & Sql & vbCrLf & SDestArchivo)
+            If NumArchivoAbierto > 0 Then FileClose(NumArchivoAbierto)
             If NumeroArchivo = 0 And _Sesion.Db.HayTransaccion Then _Sesion.Db.Transaccion("R")
         End Try
     End Function
