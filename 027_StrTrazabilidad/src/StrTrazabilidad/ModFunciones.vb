@@ -303,7 +303,10 @@ Module ModFunciones
 
 
                     CantidadBase = _Sesion.Db.A_Double(CV(1))
-                    If CantidadBase = 0 Then MsgBox("EL ESCANDALLO ESTA MAL DEFINIDO. LA CANTIDAD DEBE SER DISTINTA DE CERO ")
+                    If CantidadBase = 0 Then
+                        MsgBox("EL ESCANDALLO ESTA MAL DEFINIDO. LA CANTIDAD DEBE SER DISTINTA DE CERO ")
+                        Return False
+                    End If
                     If Ud <> "" Then TxtUd = " (" & Ud & ")"
                     If CantidadFinal = 0 Then
                         If Util.StrInputBox("¿Cantidad" & TxtUd & " a obtener?" & vbCrLf & "Articulo:" & Articulo & vbCrLf & CV(0).ToString, CantidadTxt, True, False, "ESCANDALLO: " & CodigoEscandallo, False, False, False, False) Then
@@ -318,7 +321,7 @@ Module ModFunciones
                     Dim Factor As Double = Cantidad / CantidadBase
                     If Cantidad <> 0 Then
                         CantidadFinal = Cantidad
-                        _Sesion.Db.EjecutarSql("UPDATE " & TablaE & " SET CantidadCalculo=" & _Sesion.Db.SQL.A_Numero(Cantidad * Factor) & sW)
+                        _Sesion.Db.EjecutarSql("UPDATE " & TablaE & " SET CantidadCalculo=" & _Sesion.Db.SQL.A_Numero(Cantidad) & sW)
                         ' The same WHERE text (Codigo and ArticuloBase) is applied to the lines
                         ' table, so that table must carry both columns.
                         _Sesion.Db.EjecutarSql("UPDATE " & TablaL & " SET CantidadCalculo=Cantidad*" & _Sesion.Db.SQL.A_Numero(Factor) & sW)
@@ -762,11 +765,13 @@ Module ModFunciones
     ''' </summary>
     Public Function DibujarContornoOval(ByVal Superficie As System.Drawing.Graphics, ByVal AnchoControl As Single, ByVal AltoControl As Single,
                                             Optional ByVal Radio As Single = 20, Optional ByVal Espesor As Single = 2, Optional ByVal Pluma As Pen = Nothing) As Boolean
+        Dim PlumaPropia As Boolean = False
         Try
             Dim _Med As Single = Espesor / 2
 
             If Pluma Is Nothing Then
                 Pluma = New Pen(Color.Blue, _Med)
+                PlumaPropia = True
             End If
 
             ' SUPERIOR
@@ -787,6 +792,8 @@ Module ModFunciones
 
         Catch ex As Exception
 
+        Finally
+            If PlumaPropia AndAlso Pluma IsNot Nothing Then Pluma.Dispose()
         End Try
     End Function
 
@@ -853,12 +860,13 @@ Module ModFunciones
             End If
             Dim Dt As DataTable = _Sesion.Db.DataTable(Sql)
             If Dt IsNot Nothing Then
-                Dim R As DataRow = Dt.Rows(0)
+                Dim R As DataRow = Nothing
+                If Dt.Rows.Count > 0 Then R = Dt.Rows(0)
                 For n As Integer = 0 To Dt.Columns.Count - 1
                     Dim LVI As New System.Windows.Forms.ListViewItem
                     Dim texto As String = Dt.Columns(n).ColumnName
                     LVI.Text = texto
-                    LVI.SubItems.Add(R(n).ToString)
+                    LVI.SubItems.Add(If(R Is Nothing, "", R(n).ToString))
                     LVI.SubItems.Add("")
                     LVI.SubItems.Add(texto)
 
