@@ -112,6 +112,7 @@ Module ModKJ
                     _Sesion.Db.EjecutarSql("UPDATE ELEM_RECEPCION SET COD_UBICACION='KJ',FECHA_UBICA=" & _Sesion.Db.SQL.A_Fecha(Now) & " WHERE ID='" & Replace(Id, "'", "''") & "'")
                     Return True
                 End If
+                Return False
             Loop
 
         Catch ex As Exception
