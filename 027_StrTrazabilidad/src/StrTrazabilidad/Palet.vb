@@ -73,7 +73,7 @@ Public Class Palet
             For Each Rw As DataRow In Tabla.Rows
 
                 Dim IdElem As String = Rw(0).ToString
-                Arti = ""
+                Arti = Rw(1).ToString
 
                 RespNElementos = RespNElementos + 1
                 If RespNElementos = 1 Then
