@@ -47,7 +47,7 @@ Partial Public Class Doc
                         Return False
                 End Select
 
-                Dim F As New CalriRia.FrmDocEmail(_ST.Core, tipoDoc)
+                Using F As New CalriRia.FrmDocEmail(_ST.Core, tipoDoc)
                 Dim auxMail As String
                 If F.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Dim log As New SW.FListaMensajes
@@ -254,8 +254,10 @@ Partial Public Class Doc
                     log.NuevaLinea(enviadosOK & " documentos enviados")
                     If enviadosNOK > 0 Then log.NuevaLinea(enviadosNOK & " no puedieron ser enviados")
                     log.ShowDialog()
+                    Return enviadosOK > 0 AndAlso enviadosNOK = 0
 
                 End If
+                End Using
             Catch ex As Exception
                 SW.Util.MostrarError(ex)
             End Try
