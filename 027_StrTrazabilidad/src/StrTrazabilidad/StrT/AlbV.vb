@@ -199,6 +199,7 @@ Partial Public Class Doc
                     F.ShowDialog()
                     ' End terminates the whole application once the form closes.
                     If FinalizarAlCerrar Then End
+                    Return True
 
                 Catch ex As Exception
                     SW.Util.MostrarError(ex)
