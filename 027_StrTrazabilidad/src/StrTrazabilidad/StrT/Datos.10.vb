@@ -228,6 +228,10 @@ Partial Public Class Datos
                             ' DISTINCT over LEFT(POSICION, Digitos) gives one label per prefix.
                             ' For example, with Digitos 2, positions 0101 and 0102 both give 01
                             ' and print a single label.
+                            If Digitos <= 0 Then
+                                MsgBox("Nº DE DIGITOS INCORRECTO")
+                                Exit Function
+                            End If
                             If Digitos > 0 Then SQL = "SELECT DISTINCT UBICACION,LEFT(POSICION," & Digitos & ") AS POSIC FROM TB_POSICIONES WHERE UBICACION='" & Replace(Ubicacion, "'", "''") & "' "
                     End Select
 
