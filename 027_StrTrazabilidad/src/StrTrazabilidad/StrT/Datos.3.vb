@@ -117,6 +117,8 @@ Namespace StrTrazabilidad.StrT
 
                                 _Sesion.Db.EjecutarSql(Sql, False)
                             Next
+
+                            Return True
                         Catch ex As Exception
                             SW.Util.MostrarError(ex, "")
                         End Try
