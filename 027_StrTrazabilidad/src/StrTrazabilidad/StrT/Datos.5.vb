@@ -372,6 +372,7 @@ Partial Public Class Datos
                 Pantalla.z_SeriePr = Serie
                 If VentanaPadre Is Nothing Then
                     Pantalla.ShowDialog()
+                    Return True
                 Else
                     Dim Tag As String
                     Tag = "TRAZABILIDAD"
@@ -415,6 +416,7 @@ Partial Public Class Datos
                     Pantalla.GrFecha.FechaDesde = Desde
                     Pantalla.GrFecha.FechaHasta = Desde
                     Pantalla.ShowDialog()
+                    Return True
                 Else
                     Dim Tag As String
                     Tag = "ESCANDALLO"
