@@ -22,6 +22,7 @@ Partial Public Class Datos
             Try
                 Dim DT As DataTable = DimeDataTable(EsCompra)
                 SW.Form.Control.Combo.Rellena(DT, ComboTarifa, 12)
+                Return True
             Catch ex As Exception
                 MostrarError(ex)
             End Try
@@ -242,6 +243,7 @@ Partial Public Class Datos
                     End If
                     ' Counts only the lines for which NuevaLinea returned True.
                     MsgBox(nLineasNuevas & " PRECIOS COPIADOS")
+                    Return True
                 Else
                     DarMensaje("Cancelado")
                 End If
