@@ -276,6 +276,7 @@ Partial Public Class Datos
                     Dim F As New FTarifasIncrementos
                     F.z_FechaAltas = FechaAlta
                     F.ShowDialog()
+                    F.Dispose()
                 End If
             Catch ex As Exception
                 MostrarError(ex, "")
@@ -293,9 +294,10 @@ Partial Public Class Datos
                     End If
                     Dim SQL As String = "SELECT EMPRESA,TARIFA,DESCRIPCION,DIVISA,CH_ACTIVA,TARIFA_BASE,OBSERVACION,USUARIO,FECHA_CREA,CH_MAQUILA,TIPO_TARIFA,PORC_DTO_BASE "
                     SQL &= " FROM TB_TARIFAS "
+                    SQL &= " WHERE EMPRESA=" & _Sesion.Db.SQL.PonComillas(_ST.Core.Sistema.Empresa.Codigo)
                     ' An empty TipoTarifa lists every type.
                     If TipoTarifa <> "" Then
-                        SQL &= " WHERE TIPO_TARIFA=" & _Sesion.Db.SQL.PonComillas(TipoTarifa)
+                        SQL &= " AND TIPO_TARIFA=" & _Sesion.Db.SQL.PonComillas(TipoTarifa)
                     End If
                     SQL &= " ORDER BY TARIFA"
                     Dim L As New FGrDatos
@@ -380,11 +382,15 @@ Partial Public Class Datos
                     FD.z_Articulo = CodArticulo
                     If VentanaPadre Is Nothing Then
                         FD.ShowDialog()
+                        FD.Dispose()
                     Else
                         Dim NombreVentana As String = "TARIFAS"
                         ' If that child is already loaded, no second window is created and True is
                         ' returned.
-                        If SW.Form.MDI.EstaCargado(VentanaPadre, NombreVentana, True) Then Return True
+                        If SW.Form.MDI.EstaCargado(VentanaPadre, NombreVentana, True) Then
+                            FD.Dispose()
+                            Return True
+                        End If
                         FD.Tag = NombreVentana
                         FD.MdiParent = VentanaPadre
                         FD.Show()
