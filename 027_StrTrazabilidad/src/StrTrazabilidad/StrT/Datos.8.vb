@@ -83,9 +83,12 @@ Partial Public Class Datos
                                         Return Nothing
                                     End If
                                 Else
-                                    MsgBox("Certificado de firma incorrecto")
+                                    MsgBox("Sello de firma incorrecto")
                                     Return Nothing
                                 End If
+                            Else
+                                MsgBox("Certificado de firma incorrecto")
+                                Return Nothing
                             End If
                         Else
                             MsgBox("Certificado o sello de firma digital mal definidos" & vbCrLf & "Ruta certificado: " & certRuta & vbCrLf & "Ruta imagen: " & selloRuta)
@@ -200,6 +203,7 @@ Partial Public Class Datos
                     ' The summary is shown only when the email dialog was confirmed and no early
                     ' exit happened.
                     lista.ShowDialog()
+                    Return True
                 End If
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")
@@ -351,6 +355,7 @@ Partial Public Class Datos
                                             If CodExplotacion.Length > 2 Then
                                                 CodExplotacion = CodExplotacion.Substring(0, CodExplotacion.Length - 2)
                                             End If
+                                            Return DimeExplotacion(CodExplotacion, RespTipoTercero, RespCodTercero, RespCodCentro, soloActivos)
                                         End If
                                     End If
                                 Else
