@@ -402,6 +402,7 @@ Namespace StrTrazabilidad.StrT
                             With _Sesion.Db.Diccionario.DimeCampo("ARTICULOS", "TERCERO_INTERNO")
                                 dz = .Descripcion
                                 ea = .Observacion
+                                Observacion = ea
                             End With
                         Catch
                         End Try
