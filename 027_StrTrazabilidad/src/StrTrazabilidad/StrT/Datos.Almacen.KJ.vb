@@ -186,7 +186,9 @@ Partial Public Class Datos
                         Tipo = 0
                         Modo = 0
 
-                        SQL = "p_host_ImportProcessOrder " & KJ_BBDD.SQL.PonComillas(Order) _
+                        SQL = "declare @answer int"
+                        SQL &= vbNewLine & "declare @messagecode int"
+                        SQL &= vbNewLine & "exec p_host_ImportProcessOrder " & KJ_BBDD.SQL.PonComillas(Order) _
                             & "," & Estado.ToString _
                             & "," & Resource _
                             & "," & Tipo.ToString _
@@ -196,9 +198,20 @@ Partial Public Class Datos
                             & "," & KJ_BBDD.SQL.A_Fecha(_ST.Core.Fecha, False) _
                             & "," & KJ_BBDD.SQL.A_Fecha(_ST.Core.Fecha, False) _
                             & ",0,NULL," & KJ_BBDD.SQL.PonComillas(BatchName) _
-                            & ",NULL,NULL"
+                            & ",@answer output, @messageCode output"
+                        SQL &= vbNewLine & "select @answer,@messagecode"
 
-                        Resultado = KJ_BBDD.EjecutarSql(SQL, False)
+                        Dim Campos() As Object = KJ_BBDD.DimeValorCampos(SQL)
+                        If Campos Is Nothing OrElse KJ_BBDD.A_Integer(Campos(0)) <> 1 Then
+                            Error1 = "** FALLO ** Error creando ProcessOrder " & Order
+                            If Campos IsNot Nothing Then Error1 &= " " & KJ_BBDD.A_Integer(Campos(1))
+                            If Not FLog Is Nothing Then
+                                FLog.NuevaLinea(Error1)
+                            Else
+                                MsgBox(Error1)
+                            End If
+                            Return ""
+                        End If
 
                         Return Order
                     Catch ex As Exception
