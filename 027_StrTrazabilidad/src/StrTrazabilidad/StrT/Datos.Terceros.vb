@@ -176,6 +176,9 @@ Partial Public Class Datos
 
           If Trim(Where) <> "" Then
             Select_ &= " WHERE " & Where & " " & Filtro
+          ElseIf Filtro <> "" Then
+            Select_ &= " WHERE " & Filtro
+            Select_ = Select_.Replace(" WHERE  AND ", " WHERE ")
           End If
 
           ' The copy is taken before the rename so the same query runs once over V_TERC_TIPO and
@@ -414,6 +417,7 @@ Partial Public Class Datos
             CtaIrpfAlquiler = CorregirCuenta(CodTercero, CtaIrpfAlquiler, PrefijoCont)
 
           End If
+          Return True
         End If
 
       Catch ex As Exception
@@ -523,6 +527,7 @@ Partial Public Class Datos
             CtaProvision = CorregirCuenta(CodTercero, CtaProvision, PrefijoCont)
             CtaIrpfAlquiler = CorregirCuenta(CodTercero, CtaIrpfAlquiler, PrefijoCont)
           End If
+          Return True
         End If
 
       Catch ex As Exception
