@@ -32,6 +32,7 @@ Public Shared Function ReemplazaFecha(ByVal texto As String, _
         If pos <= 0 Then Exit While
         F = StrExtensiones.Extensiones.STR_TextoEntreTexto(texto, prefijo, sufijo)
         If F = "" Then
+            If InStr(texto, prefijo & sufijo) <= 0 Then Exit While
             'PARA EL CASO {Now}
             texto = texto.Replace(prefijo & sufijo, Format(Now, "d"))
         Else
@@ -378,6 +379,7 @@ Partial Public Class Almacen
                     SSQL &= " WHERE (SortGroup IS NULL OR SortGroup<>'I')"
                     SSQL &= KJ_BBDD.SQL.DimeFiltroSucesivo("", "Resource", CadBalanzas)
                     Dim RS = KJ_BBDD.DataTable(SSQL)
+                    If RS Is Nothing Then Return False
                     For Each r As DataRow In RS.Rows
                         Dim CodArticulo As String = r("ProductID").ToString
                         Dim CodigoArticulo = DimeCodArticuloDadoKj(CodArticulo)
@@ -458,6 +460,7 @@ Partial Public Class Almacen
                         ' no code the row stays unmarked and is retried next run. If the mark
                         ' fails after a save, the next run saves the weighing again.
                         CodElementoResp = SIQ.GrabarNuevo("", "ELEM_RECEPCION")
+                        If CodElementoResp <> "" Then
                         Select Case Tipo_ET_PT
                             Case "ET"
                                 'ENTRADA EN TRANSFORMACION
@@ -466,6 +469,7 @@ Partial Public Class Almacen
                                                                                              FechaProduccion, "", "", 0, "", False, "", 0, 0, "", "", "", False)
 
                         End Select
+                        End If
                         If CodElementoResp <> "" Then
                             ' The count includes saved elements whose source row could not be
                             ' marked.
