@@ -337,6 +337,7 @@ Partial Public Class Datos
                     If datos > 0 Then
                         CodArticulo = DV.Item(0).Item("COD_ARTICULO").ToString
                         Nombre = DV.Item(0).Item("NOMBRE").ToString
+                        Familia = DV.Item(0).Item("FAMILIA").ToString
                         If HayTercero Then
                             Dim CodArtTercero As String = DV.Item(0).Item("COD_ART_TERCERO").ToString
                             ' With a supplier reference, the name is returned as reference-name.
@@ -522,6 +523,7 @@ Partial Public Class Datos
                         f.TEan.Text = CodigoEan
                     End If
                     f.ShowDialog()
+                    f.Dispose()
                     Return True
                 End If
             Catch ex As Exception
@@ -538,6 +540,7 @@ Partial Public Class Datos
             Try
                 Dim f As New FArtCalculoStock
                 f.ShowDialog()
+                f.Dispose()
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")
             End Try
