@@ -182,6 +182,8 @@ Partial Public Class Doc
                 SqlT = "SELECT C.COD_TERCERO,C.COD_CENTRO,C.COD_TIPO,C.DIVISA,C.TARIFA"
                 SqlT &= " FROM TB_CENTROS_CLI C"
                 SqlT &= " WHERE " & Condi
+                ' A centre matching by buyer EAN is read before one matching another column.
+                SqlT &= " ORDER BY CASE WHEN C.EDI_EanComprador='" & Replace(EanReceptor, "'", "''") & "' THEN 0 ELSE 1 END"
                 Dim ReadT As Object() = _Sesion.Db.DimeValorCampos(SqlT)
                 If ReadT IsNot Nothing Then
                     RespCodTercero = ReadT(0).ToString
