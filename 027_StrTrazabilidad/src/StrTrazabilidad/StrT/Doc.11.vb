@@ -220,6 +220,7 @@ Namespace StrTrazabilidad.StrT
                                 Case "LOC"
                                     If P <> 0 Then
                                         Dim ClienteOk As Boolean = False
+                                        Dim PedidoOk As Boolean = True
                                         ' The EAN in columns 4-16 selects the header created for
                                         ' that delivery point. The quantity follows in columns
                                         ' 17-28.
@@ -234,6 +235,7 @@ Namespace StrTrazabilidad.StrT
 
                                                 If ValoresPedido Is Nothing Then
                                                     MsgBox("Pedido no encontrado: " & CodPedido)
+                                                    PedidoOk = False
                                                 Else
                                                     PedidoLeido = ValoresPedido(0).ToString
                                                     CodCentro = ValoresPedido(1).ToString
@@ -254,9 +256,10 @@ Namespace StrTrazabilidad.StrT
                                         Cantidad = A_Double(StrCantidad)
                                         Dim FechaEnt As Date = _ST.Core.Empresa.Docs.AlbV.DimeFechaEntrega(CodPedido)
 
-                                        If _ST.Core.Empresa.Docs.AlbV.GrabarLineaPedido(CodPedido, FechaEnt, CodArticulo, PedidoLeido, CodCentro, TipoVentas, Nothing, Cantidad, PrecioUnitario, RegIva) Then
+                                        If PedidoOk AndAlso _ST.Core.Empresa.Docs.AlbV.GrabarLineaPedido(CodPedido, FechaEnt, CodArticulo, PedidoLeido, CodCentro, TipoVentas, Nothing, Cantidad, PrecioUnitario, RegIva) Then
                                         Else
                                             MsgBox("Fallos al grabar la línea")
+                                            HuboErrores = True
                                         End If
                                     End If
                             End Select
@@ -374,6 +377,7 @@ Namespace StrTrazabilidad.StrT
                     Next
                     Return Cabecera
                 Catch ex As Exception
+                    HayFallos = True
                     SW.Util.MostrarError(ex, "")
                 End Try
             End Function
@@ -403,6 +407,7 @@ Namespace StrTrazabilidad.StrT
 
                     ' The whole record is converted before slicing, so every amount uses the local
                     ' separator. Since Linea is ByRef, the caller's variable changes too.
+                    Dim LineaTexto As String = Linea
                     If _ST.Core.SeparadorDecimal <> "." Then
                         Linea = Linea.Replace(".", _ST.Core.SeparadorDecimal)
                     End If
@@ -420,7 +425,7 @@ Namespace StrTrazabilidad.StrT
                                 Exit Try
                             End If
 
-                            NumeroDoc = Trim(Mid(Linea, 7, 12))
+                            NumeroDoc = Trim(Mid(LineaTexto, 7, 12))
                             Dim sFecha As String = Mid(Linea, 19, 8)
                             If Trim(sFecha) <> "" Then
                                 ' The field is yyyyMMdd. It is rearranged into day/month/year text
@@ -438,12 +443,12 @@ Namespace StrTrazabilidad.StrT
                                 FechaEntrega = _ST.Core.Fecha
                             End If
 
-                            Filler = Trim(Mid(Linea, 51, 70))
-                            EanCliente = Mid(Linea, 145, 13)
-                            CodSubcliente = Mid(Linea, 188, 13)
-                            RefPedCliente = Mid(Linea, 317, 13)
-                            Divisa = Trim(Mid(Linea, 343, 3))
-                            Descripcion = Trim(Mid(Linea, 363, 3)) 'TiPagamiento
+                            Filler = Trim(Mid(LineaTexto, 51, 70))
+                            EanCliente = Mid(LineaTexto, 145, 13)
+                            CodSubcliente = Mid(LineaTexto, 188, 13)
+                            RefPedCliente = Mid(LineaTexto, 317, 13)
+                            Divisa = Trim(Mid(LineaTexto, 343, 3))
+                            Descripcion = Trim(Mid(LineaTexto, 363, 3)) 'TiPagamiento
                             ImporteDescuento = A_Double(Mid(Linea, 366, 13))
                             ImporteCargo = A_Double(Mid(Linea, 379, 13))
                             PorcentajeDescuento = A_Double(Mid(Linea, 392, 5))
