@@ -141,6 +141,7 @@ Partial Public Class Doc
                             If NoAvisar = False Then
                                 Util.DarMensaje("FACTURA ACTUALIZADA PTE=" & Ptes)
                             End If
+                            Return True
                         Else
                             MsgBox("LA FACTURA '" + CodFactura + "' NO HA PODIDO SER ACTUALIZADA")
                         End If
