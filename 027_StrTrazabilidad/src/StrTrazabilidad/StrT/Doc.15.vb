@@ -94,6 +94,10 @@ Partial Public Class Doc
                     Dim Rw As DataRow = dt.Rows(0)
 
                     Nuevo = Rw.Item(0).ToString
+                    ' Text ordering puts "999" after "1000", so the highest counter is taken by value.
+                    For Each RwC As DataRow In dt.Rows
+                        If Extensiones.A_Double(RwC.Item(0).ToString.Substring(8)) > Extensiones.A_Double(Nuevo.Substring(8)) Then Nuevo = RwC.Item(0).ToString
+                    Next
                     ' The first 8 characters are the ddMMyyyy prefix; the rest is the counter,
                     ' incremented with its width kept, e.g. "15032024012" gives "012", then "013".
                     ' Past "999" the width grows to "1000".
