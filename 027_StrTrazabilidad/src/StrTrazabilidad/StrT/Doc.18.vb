@@ -214,8 +214,8 @@ Partial Public Class Doc
                 ' LO PRIMERO ES COLOCAR EL CÓDIGO DE LA ENTRADA INTRASTAT
 
                 Dim Sql As String
-                Sql = "UPDATE " & TablaCab & " SET INTRA_CODENTA=T.INTRA_CODENTA"
-                Sql &= " FROM TB_CABFACT C JOIN TB_TERCEROS T ON T.COD_TERCERO=C.COD_TERCERO"
+                Sql = "UPDATE C SET INTRA_CODENTA=T.INTRA_CODENTA"
+                Sql &= " FROM " & TablaCab & " C JOIN TB_TERCEROS T ON T.COD_TERCERO=C.COD_TERCERO"
                 ' Fills the Intrastat entry code only where the invoice lacks one, so a value
                 ' already set is never overwritten.
                 Sql &= " WHERE T.INTRA_CODENTA IS NOT NULL AND C.INTRA_CODENTA IS NULL "
@@ -267,6 +267,7 @@ Partial Public Class Doc
                     _Sesion.db.EjecutarSql(Sql, False)
 
                 Next
+                Return True
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")
             End Try
