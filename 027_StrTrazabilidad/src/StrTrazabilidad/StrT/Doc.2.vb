@@ -61,10 +61,9 @@ Partial Public Class Doc
                         ' When both CIFs are the company's, the customer code comes from the
                         ' header's DestinoCodigo instead of from the order.
                         If OrigenCif = CifEmpresa And DestinoCif = CifEmpresa Then CodTercero = DR("DestinoCodigo").ToString 'ES TRASPAS
-                        ' Needs CodTercero to have at least two characters, or Substring throws.
                         ' Codes starting with "CI" are processed even when the order is already
                         ' closed. Other codes are processed only while it is open.
-                        If CodTercero.Substring(0, 2) = "CI" OrElse Not _ST.Core.Empresa.Docs.AlbV.EstaCerrado(Id) Then
+                        If CodTercero.StartsWith("CI", StringComparison.Ordinal) OrElse Not _ST.Core.Empresa.Docs.AlbV.EstaCerrado(Id) Then
                             Dim nL As Integer = 0
                             Dim NoL As Integer = 0
                             For Each DRL As DataRow In DS.Tables("Det").Rows
@@ -96,7 +95,7 @@ Partial Public Class Doc
                                         IdDetalle = Caja
                                         Caja = ""
                                     End If
-                                    If CodTercero.Substring(0, 2) = "CI" Then 'REMOTO
+                                    If CodTercero.StartsWith("CI", StringComparison.Ordinal) Then 'REMOTO
                                         'Buscar el sscc en elemento
                                         Dim Ubicacion As String
                                         Ubicacion = Datos.Terceros.DimeDato(CodTercero, "REMOTO_UBICACION")
@@ -506,10 +505,8 @@ Partial Public Class Doc
                     Info = Info & vbNewLine & "CIF incorrecto: ORIGEN: " & OrigenCif & "  DESTINO: " & DestinoCif
                     Info = Info & vbNewLine & "XXXX: " & tipo & " - " & Id
                     NO += 1
-                    ' Returns at once, so later headers are not processed, the file is neither
-                    ' moved to OK nor to KO, and the log entry and summary email below are
-                    ' skipped.
-                    Return False
+                    ' Later headers are not processed; the file goes to KO below.
+                    Exit For
                 End If
             Next
             ' The file goes to OK only if every header was closed. An empty "Cab" table leaves rec
@@ -548,7 +545,7 @@ Partial Public Class Doc
                 EM.Enviar(EmailDestinoError, "Importación XML:" & Archivo, Info)
             End If
         End If
-        ' Cleared here only. The early return above skips this line.
+        ' Cleared here only.
         _Sesion.OmitirGrabarLog = False
         Return Resultado
 
