@@ -173,7 +173,6 @@ Namespace StrTrazabilidad.StrT
 
                         For Each R As DataRow In Tb.Rows
                             'Nueva linea numerada
-                            Numlinea += 1
                             Dim TipoFraLiquidacion As String = R(0).ToString
                             If TipoFraLiquidacion = "" Then
                                 FF.NuevaLinea("No se ha definido el tipo de factura en la liquidación. Tipo:" & TipoLiquidacion)
