@@ -543,7 +543,7 @@ Namespace StrTrazabilidad.StrT
             End Function
 
             ''' <summary>
-            ''' The result of EjecutarSql is not checked, and True is returned.
+            ''' Returns the result of EjecutarSql.
             ''' </summary>
             Public Shared Function ReasignarPrecioVentaDetalle_C(ByVal Condicion As String) As Boolean
                 ' An empty condition would reprice every matched element, so it is refused.
@@ -559,9 +559,7 @@ Namespace StrTrazabilidad.StrT
                 ' The condition is raw SQL. It can use the aliases E, C and L.
                 Sql &= " WHERE " & Condicion
 
-                _Sesion.Db.EjecutarSql(Sql)
-
-                Return True
+                Return _Sesion.Db.EjecutarSql(Sql)
             End Function
 
             Public Shared Function ConformarVarios() As Boolean
@@ -589,7 +587,7 @@ Namespace StrTrazabilidad.StrT
 
                                 Dim Cab As DataTable = _Sesion.Db.DataTable(Sql)
 
-                                If Not Cab Is Nothing Then
+                                If Not Cab Is Nothing AndAlso Cab.Rows.Count > 0 Then
                                     Dim CodPedido As String = Cab.Rows(0).Item(0).ToString
                                     If Conformar(CodPedido) Then
                                         Cont += 1
