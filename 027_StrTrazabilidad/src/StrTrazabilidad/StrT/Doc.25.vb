@@ -40,7 +40,7 @@ Partial Public Class Doc
                                 sql = sql + " AND SIGES_CDEJERCI='" + Format(_ST.Core.Fecha, "yy") + "'"
                                 sql = sql + " AND SIGES_CDNUMERO=" + CStr(Num)
                                 Dim dt As DataTable = _Sesion.Db.DataTable(sql, Nothing, "Table", False)
-                                If dt IsNot Nothing Then
+                                If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
                                     Dim CodDoc As String = dt.Rows(0)(0).ToString
                                     Dim CodRepartidorAct As String = dt.Rows(0)(1).ToString
                                     If CodRepartidor <> CodRepartidorAct Then
@@ -90,7 +90,7 @@ Partial Public Class Doc
                 Dim CodFacturaServ As String = DimeValorCampo(CodPedido, "COD_FACTURA")
                 If CodFacturaServ <> "" Then
                     If MsgBox("Ya estaba generado el albarán de servicios para el documento " + CodPedido + ". ¿Desea verlo?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        _ST.Core.Empresa.Docs.AlbV.WinPantallaEditarAlbV(CodPedido, Nothing)
+                        _ST.Core.Empresa.Docs.AlbV.WinPantallaEditarAlbV(CodFacturaServ, Nothing)
                     End If
                     Return ""
                 End If
