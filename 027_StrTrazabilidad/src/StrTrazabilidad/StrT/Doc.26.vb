@@ -94,8 +94,8 @@ Partial Public Class Doc
                     MsgBox("No se ha indicado el código de pedido de venta")
                     Exit Function
                 End If
-                ' The order code goes into the filter unquoted, exactly as received.
-                Doc.Elementos.PantallaLista(FormPadre, FElementosLista.tiposRegistros.Todos, "CodPedidoVenta=" & CodPedido)
+                ' The order code is quoted before it goes into the filter.
+                Doc.Elementos.PantallaLista(FormPadre, FElementosLista.tiposRegistros.Todos, "CodPedidoVenta=" & _Sesion.Db.SQL.PonComillas(CodPedido))
             Catch ex As Exception
                 Dim m = SW.Util.MostrarError(ex)
             End Try
