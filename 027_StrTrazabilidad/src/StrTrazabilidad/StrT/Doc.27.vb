@@ -176,7 +176,7 @@ Namespace StrTrazabilidad.StrT
             ''' Works out a commission for each line of the delivery note, writes it into the line's
             ''' EUR_REPARTO or EUR_AGENTE column, and returns the total. Tipo must be "REPARTIDOR"
             ''' or "AGENTE" because it is also spliced into the SQL as a column name. On an
-            ''' exception the result is 0 and HayFallo is left unchanged.
+            ''' exception the result is 0 and HayFallo is set to True.
             ''' </summary>
             Private Shared Function CalculaComision(ByVal CodPedido As String, ByVal Tercero As String, ByVal Centro As String, ByVal TipoTercero As String, ByVal CodPersonal As String, ByVal Tipo As String, Optional ByRef HayFallo As Boolean = False) As Double
                 Try
@@ -263,6 +263,7 @@ Namespace StrTrazabilidad.StrT
                     Return CDbl(Format(Total, Gl_FormatoEur))
 
                 Catch ex As Exception
+                    HayFallo = True
                     MostrarError(ex, "")
                 End Try
 
@@ -279,6 +280,7 @@ Namespace StrTrazabilidad.StrT
 
                     If Padre Is Nothing Then
                         flau.ShowDialog()
+                        flau.Dispose()
                     Else
                         flau.MdiParent = Padre
                         flau.Show()
