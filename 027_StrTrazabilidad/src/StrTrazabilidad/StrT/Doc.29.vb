@@ -268,7 +268,7 @@ Partial Public Class Doc
                   PropColumnas(2).Formato = _ST.Core.FormatoPeso
                   PropColumnas(3).Formato = Gl_FormatoEur
                   '
-                  PropColumnas(4).Columna = iPrimerasColumnas + 4 : PropColumnas(4).Formato = Gl_FormatoPrecioEur : PropColumnas(4).CalcularMedia = True : PropColumnas(4).MediaColumnaNumerador = iPrimerasColumnas + 3 : PropColumnas(4).MediaColumnaNumerador = iPrimerasColumnas + 2
+                  PropColumnas(4).Columna = iPrimerasColumnas + 4 : PropColumnas(4).Formato = Gl_FormatoPrecioEur : PropColumnas(4).CalcularMedia = True : PropColumnas(4).MediaColumnaNumerador = iPrimerasColumnas + 2
                   PropColumnas(5).Columna = iPrimerasColumnas + 5 : PropColumnas(5).Formato = Gl_FormatoPrecioEur
                   If FF.ChPreciosMinMax.Checked Then
                      ' The array grows to eight entries only when the min and max price columns
@@ -282,6 +282,7 @@ Partial Public Class Doc
                   Return True
                End With
             Catch ex As Exception
+               MostrarError(ex)
             End Try
          End Function
       End Class
