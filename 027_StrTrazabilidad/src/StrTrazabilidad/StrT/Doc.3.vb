@@ -29,7 +29,7 @@ Namespace StrTrazabilidad.StrT
                 ' with ForzarLecturaBD False so the data is not read again.
                 If ForzarLecturaBD OrElse _DRC Is Nothing Then
                     If _Id <> 0 Then
-                        If CargarDatos() Then Return ValorCampoCabecera(Campo, "", False)
+                        If CargarDatos() Then Return ValorCampoCabecera(Campo, Formato, False)
                     Else
                         MsgBox("Antes debe grabar el documento")
                     End If
@@ -221,7 +221,7 @@ Namespace StrTrazabilidad.StrT
                 If Moneda = "" Then
                     Moneda = _ST.Core.Empresa.Moneda
                     CambioEur = _ST.Core.Sistema.Monedas.DimeCambio(Moneda, _ST.Core.MonedaEur, 1, False, False)
-                    ActualizarCabecera(New String() {"Moneda", "CambioEur"}, New String() {_Sesion.Db.SQL.PonComillas(Moneda), "1"}, "")
+                    ActualizarCabecera(New String() {"Moneda", "CambioEur"}, New String() {_Sesion.Db.SQL.PonComillas(Moneda), _Sesion.Db.SQL.A_Numero(CambioEur)}, "")
                 End If
                 FormatoMon = _ST.Core.Sistema.Monedas.DimeFormatoMoneda(Moneda, NDecimalesMon, FormatoPrecioMon, NDecPrecioMon)
                 ' When the currency has no price format of its own, prices use the amount format
@@ -239,7 +239,7 @@ Namespace StrTrazabilidad.StrT
 
         ''' <summary>
         ''' Rebuilds the per-tax-code summary table from the lines. Returns True when all statements
-        ''' run, and False after showing an error.
+        ''' run, and False when one fails.
         ''' </summary>
         Private Function CalcularResumen(ByVal PDtoCab As Double, ByVal CambioEur As Double, ByVal NDecimalesMon As Integer) As Boolean
             Try
@@ -276,7 +276,9 @@ Namespace StrTrazabilidad.StrT
                 ' different rates end up in separate summary rows.
                 SQL = SQL & " GROUP BY L.Id,L.CodIva,L.TipoIva,L.TipoRe,L.TipoIrpf"
                 SQL = SQL & " ORDER BY L.CodIva"
-                _Sesion.Db.EjecutarSql(SQL, False)
+                Dim N As Integer = _Sesion.Db.EjecutarSql(SQL, False)
+                ' No summary row for a document with lines means the statement failed.
+                If N = 0 AndAlso _Sesion.Db.DimeValorCampo_int("SELECT COUNT(*) FROM " & TL & " WHERE Id=" & _Id.ToString) > 0 Then Return False
 
                 ' VAT, surcharge and withholding are worked out only after the grouped bases
                 ' exist, and each group is rounded on its own. For example, ImpBaseMon 100.00 with
@@ -289,7 +291,7 @@ Namespace StrTrazabilidad.StrT
                 SQL = SQL & ",ImpIrpfMon=ROUND(ImpBaseMon*TipoIrpf/100," & NDecimalesMon.ToString & ")"
                 SQL = SQL & ",ImpIrpfEur=ROUND(ImpBaseEur*TipoIrpf/100," & Gl_NDecimalesEur.ToString & ")"
                 SQL = SQL & " WHERE Id=" & _Id.ToString
-                _Sesion.Db.EjecutarSql(SQL, False)
+                If _Sesion.Db.EjecutarSql(SQL, False) = 0 AndAlso N > 0 Then Return False
 
                 ' This runs as a separate statement so that it reads the tax amounts stored by the
                 ' previous update. Withholding is subtracted: 100 + 21 + 5.2 - 15 = 111.2.
@@ -297,7 +299,7 @@ Namespace StrTrazabilidad.StrT
                 SQL = SQL & " ImpTotalMon=ROUND(ImpBaseMon+ImpIvaMon+ImpReMon-ImpIrpfMon," & NDecimalesMon.ToString & ")"
                 SQL = SQL & ",ImpTotalEur=ROUND(ImpBaseEur+ImpIvaEur+ImpReEur-ImpIrpfEur," & Gl_NDecimalesEur.ToString & ")"
                 SQL = SQL & " WHERE Id=" & _Id.ToString
-                _Sesion.Db.EjecutarSql(SQL, False)
+                If _Sesion.Db.EjecutarSql(SQL, False) = 0 AndAlso N > 0 Then Return False
 
                 Return True
             Catch ex As Exception
@@ -320,6 +322,7 @@ Namespace StrTrazabilidad.StrT
                 Dim NDecimalesMon As Integer
                 Dim NDecPrecioMon As Integer
                 Moneda = DimeMoneda(CambioEur, FormatoMon, FormatoPrecioMon, NDecimalesMon, NDecPrecioMon)
+                If Moneda = "" Then Exit Function
                 Dim PDto1 As Double = _Sesion.Db.A_Double(DRC("PDto1"))
                 Dim PDto2 As Double = _Sesion.Db.A_Double(DRC("PDto2"))
                 Dim PDto3 As Double = _Sesion.Db.A_Double(DRC("PDto3"))
@@ -339,7 +342,7 @@ Namespace StrTrazabilidad.StrT
                     ' The header totals below are summed from the per-tax-code rows. They
                     ' therefore match the sum of the rounded group amounts, not a single rounding
                     ' of the line totals.
-                    CalcularResumen(PDtoCab, CambioEur, NDecimalesMon)
+                    If Not CalcularResumen(PDtoCab, CambioEur, NDecimalesMon) Then Exit Function
                     Dim SQL As String
                     SQL = "SELECT SUM(ImpBrutoLinMon)"
                     SQL = SQL & ",SUM(ImpBrutoLinEur)"
