@@ -287,11 +287,16 @@ Namespace StrTrazabilidad.StrT
                                             Dim N As Integer = _Sesion.Db.EjecutarSql(sql)
                                             MsgBox(N.ToString & " ELEMENTOS DEL PACKING-LIST IMPORTADOS")
                                         End If
+                                        If CodNuevo = "" Then
+                                            MsgBox("Error creando la cabecera del albarán")
+                                            Return False
+                                        End If
                                         ' Totals are recalculated only after the lines and the
                                         ' packing list are in place.
                                         _ST.Core.Empresa.Docs.AlbC.Calcular(CodNuevo)
                                         MsgBox("Importación finalizada " & CodNuevo)
                                         PantallaEditar(CodNuevo)
+                                        Return True
                                     Else
                                         DarMensaje("Cancelado")
                                     End If
@@ -446,9 +451,10 @@ Namespace StrTrazabilidad.StrT
                         ' the new note code.
                         sql &= " WHERE E.CodPedidoCompra=" & _Sesion.Db.SQL.PonComillas(CodPedidoCompra)
                         sql &= " ORDER BY ID"
-                        Dim FPacking As New FLV
-                        _Sesion.Db.LV_Rellenar(FPacking.LV, sql)
-                        FPacking.ShowDialog()
+                        Using FPacking As New FLV
+                            _Sesion.Db.LV_Rellenar(FPacking.LV, sql)
+                            FPacking.ShowDialog()
+                        End Using
                     End If
                 Catch ex As Exception
                     MostrarError(ex)
