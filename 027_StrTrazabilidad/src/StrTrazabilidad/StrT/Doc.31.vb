@@ -277,10 +277,11 @@ Partial Public Class Doc
         Public Shared Function PantallaReorganizar(CodPedido As String) As Boolean
             Try
                 If CodPedido <> "" Then
-                    Dim f As New FAlbCReorganizar
+                    Using f As New FAlbCReorganizar
                     f.z_CodPedido = CodPedido
                     f.ShowDialog()
                     Return True
+                    End Using
                 End If
             Catch ex As Exception
                 MostrarError(ex)
@@ -292,7 +293,7 @@ Partial Public Class Doc
         ''' </summary>
         Public Shared Function EtiquetaResumenRecepcion(CodPedido As String) As Boolean
             Try
-                Dim F As New FListaMensajes
+                Using F As New FListaMensajes
                 ' One row per article. UDS counts elements, NETO sums gross minus tare, and PIEZAS
                 ' sums bultos. The loop below reads these columns by position 0-5, so keep the
                 ' select order.
@@ -353,6 +354,7 @@ Partial Public Class Doc
                     SacaEtiqueta(CodPedido, F)
                 End If
                 Return True
+                End Using
             Catch ex As Exception
                 MostrarError(ex)
             End Try
