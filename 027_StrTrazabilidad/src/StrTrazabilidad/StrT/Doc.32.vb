@@ -342,7 +342,7 @@ Partial Public Class Doc
                 End If
 
                 ' Imprimo el documento
-                ImprimeDocumento(Id_AlbC, Fmt, Conf, False, NoFinalizar, StrInf)
+                Return ImprimeDocumento(Id_AlbC, Fmt, Conf, False, NoFinalizar, StrInf)
 
             Catch ex As Exception
                 SW.Util.MostrarError(ex)
@@ -404,7 +404,7 @@ Partial Public Class Doc
                 End If
 
                 ' Imprimo el documento
-                ImprimeDocumento(Id_AlbC, Fmt, Conf, False, NoFinalizar, StrInf)
+                Return ImprimeDocumento(Id_AlbC, Fmt, Conf, False, NoFinalizar, StrInf)
 
             Catch ex As Exception
                 SW.Util.MostrarError(ex)
