@@ -205,6 +205,7 @@ Namespace StrTrazabilidad.StrT
                                     ' No date is passed, so Clonar asks the user for the delivery
                                     ' date of the new note.
                                     Dim codPedidoNuevo = Clonar(codPedido)
+                                    If codPedidoNuevo = "" Then Return False
                                     sql = "UPDATE TB_ALBC_CAB Set COD_PEDIDO_ORI=" & ST.Core.dbE.SQL.PonComillas(codPedidoOrigen)
                                     sql &= " WHERE COD_PEDIDO=" & ST.Core.dbE.SQL.PonComillas(codPedidoNuevo)
                                     Sesion.Db.EjecutarSql(sql, False)
