@@ -33,11 +33,19 @@ Partial Public Class Doc
                 Dim PrecioDoc As Double
                 Dim Resultado As Boolean
 
-                ' DimeLinea runs only when no line number is passed in. When a caller passes
-                ' Linea, UdsPedidas, KgsPedidos and PrecioDoc stay 0, so the UPDATE below writes
-                ' Bultos and PesoNeto as the totals instead of adding them to the stored
-                ' quantities.
-                If Linea = 0 Then Linea = Doc.AlbC.DimeLinea(CodPedidoCompra, CodArt, KgsPedidos, UdsPedidas, PrecioDoc, LineaSegunClasificacion, Clasificacion)
+                ' DimeLinea finds the line when no line number is passed in. When a caller passes
+                ' Linea, the stored units, kilos and price are read from that line, so the UPDATE
+                ' below adds Bultos and PesoNeto to them.
+                If Linea = 0 Then
+                    Linea = Doc.AlbC.DimeLinea(CodPedidoCompra, CodArt, KgsPedidos, UdsPedidas, PrecioDoc, LineaSegunClasificacion, Clasificacion)
+                Else
+                    Dim rLin As DataRow = Doc.AlbC.Linea.Datarow(CodPedidoCompra, Linea, "UD_REAL,KG_REAL,PRECIO_EUR")
+                    If rLin IsNot Nothing Then
+                        UdsPedidas = rLin("UD_REAL").ToString.A_Double
+                        KgsPedidos = rLin("KG_REAL").ToString.A_Double
+                        PrecioDoc = rLin("PRECIO_EUR").ToString.A_Double
+                    End If
+                End If
 
                 If Linea = 0 Then
                     Dim NumLinea As Integer
