@@ -80,7 +80,7 @@ Partial Public Class Doc
                                         Dim Fs As String = Li.Substring(384, 2) & "/" & Li.Substring(382, 2) & "/" & Li.Substring(378, 4)
 
                                         ' Fecha entrega
-                                        Dim Fe As String = Li.Substring(510, 2) & "/" & Li.Substring(508, 2) & "/" & Li.Substring(504, 4)
+                                        Dim Fe As String = If(Li.Length > 511, Li.Substring(510, 2) & "/" & Li.Substring(508, 2) & "/" & Li.Substring(504, 4), "")
 
                                         ' An unreadable date falls back to the current moment.
                                         ' Both dates persist for every header until the next
