@@ -289,6 +289,7 @@ Partial Public Class Doc
                     .IncrementarCampos(SL.__DB.TiposConexion.Tipo_SQLServer, "ImpTotalEur", "FLOAT", 0, 0, 0, False, "", True, False, False, "", "", "")
                 End With
             End If
+            Return True
         Catch ex As Exception
             ' The exception is shown and not rethrown, so the caller never sees it. Nothing here
             ' removes tables or fields that earlier calls in the Try block had already added to
