@@ -37,6 +37,7 @@ Partial Public Class Doc
                     fMant.MdiParent = FormPadre
                     fMant.Show()
                 End If
+                Return True
             End If
 
         Catch ex As Exception
