@@ -85,7 +85,7 @@ Partial Public Class Doc
                     Dim CodigoPedOld As String = ""
 
                     For Each R As DataRow In Dat.Rows
-                        Dim CodigoPed As String = R("COD_PEDIDO").ToString
+                        Dim CodigoPed As String = Trim(R("COD_PEDIDO").ToString)
                         ' Lines come sorted by COD_PEDIDO, so each order's lines are contiguous. A
                         ' change of code means the previous order has all its lines saved and can
                         ' get its EDI quantities. The first pass sends "", which
