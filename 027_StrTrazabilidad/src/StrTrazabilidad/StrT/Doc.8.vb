@@ -115,11 +115,6 @@ Partial Public Class Doc
                 " AND CAB.FECHA<=" & _Sesion.Db.SQL.A_Fecha(FacturarHasta) & " "
 
 
-                ' Clears FACTURADO_HASTA on every concept whose header matches the filter, before
-                ' any concept is read. NC is only shown as a count.
-                Dim NC As Integer = _Sesion.Db.EjecutarSql("UPDATE TB_DEPO_CONC SET FACTURADO_HASTA=NULL FROM TB_DEPO_CONC JOIN TB_DEPO_CAB AS CAB ON TB_DEPO_CONC.COD_DEPO=CAB.COD_DEPO WHERE " & Condic_Cambio)
-                SW.Util.DarMensaje("Corr. " & NC)
-
                 'OBTENIENDO EL COD_IVA.TIPO REGIMEN, OTROS
 
                 Sql = "SELECT DISTINCT C.CODIGO,C.CONCEPTO,C.PERIOCIDAD,C.PRECIO_KG,C.PRECIO_PALET,C.PORC_VALOR,C.FACTURADO_HASTA,C.DIVISA,C.CodIva "
@@ -191,13 +186,13 @@ Partial Public Class Doc
                         ' oDesde groups every concept row with the same code, text, periodicity,
                         ' prices, currency, VAT code and billed-to state. Identical concepts
                         ' across entries are then billed and updated together. The currency
-                        ' compared is the invoice currency Divisa, not the concept's own.
+                        ' compared is the concept's own, not the invoice currency Divisa.
                         oDesde = "C.CODIGO='" & Replace(AF_Concepto, "'", "''") & "' AND C.CONCEPTO='" & Replace(Concepto, "'", "''") & "'" _
                         & " AND C.PERIOCIDAD=" & AF_Periocidad & _
                         " AND C.PRECIO_KG=" & _Sesion.Db.SQL.A_Numero(AF_Precio_kg) _
                         & " AND C.PRECIO_PALET=" & _Sesion.Db.SQL.A_Numero(AF_Precio_palet) _
                         & " AND C.PORC_VALOR=" & _Sesion.Db.SQL.A_Numero(AF_Porcentaje_valor) _
-                        & " AND C.DIVISA='" & Replace(Divisa, "'", "''") & "'" _
+                        & " AND C.DIVISA='" & Replace(AF_DivisaEvdebex, "'", "''") & "'" _
                         & " AND C.CodIva='" & Replace(AF_TiposIva, "'", "''") & "'" _
                         & " AND " & oDesde
 
@@ -425,12 +420,13 @@ Partial Public Class Doc
                     Exit Function
                 Else
                     ' The default offered is the first day of the current month.
-                    Dim FechaHasta As Date = InputBox("Fecha de cálculo de existencias", "", "01" & Format(Now, "/MM/yyyy"))
+                    Dim TextoFecha As String = InputBox("Fecha de cálculo de existencias", "", "01" & Format(Now, "/MM/yyyy"))
                     ' Fecha_cabecera<=fecha_hasta. Fecha_salida de los elementos >FEcha_hasta
 
                     ' Fecha_hasta es el primer dia del més
 
-                    If IsDate(FechaHasta) Then
+                    If IsDate(TextoFecha) Then
+                        Dim FechaHasta As Date = CDate(TextoFecha)
                         Dim AnoMesDia As String = Format(FechaHasta, "yyyy") & Format(FechaHasta, "MM") & Format(FechaHasta, "dd")
                         Dim FechaSQL As String = _Sesion.Db.SQL.A_Fecha(FechaHasta)
                         Dim oNombre As String = SW.Util.FormGuardarArchivo("Nombre del archivo a generar", "ExDepo" & AnoMesDia, "Archivos de texto|*.txt")
@@ -533,11 +529,12 @@ Partial Public Class Doc
                                 End If
                                 Cad = Cad & Posicion & ";"
 
+                                If Cadpos <> "" Then Cadpos = Cadpos & vbCrLf
                                 Cadpos = Cadpos & Cad
 
                                 SL.Sistema.Archivo.GrabarTexto(oNombre, Cadpos, False, Nothing)
 
-                                Return False
+                                Return True
 
                             End If
                         End If
