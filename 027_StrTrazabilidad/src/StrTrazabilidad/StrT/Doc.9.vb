@@ -84,7 +84,7 @@ Namespace StrTrazabilidad.StrT
 					If Not CasillaTexto Is Nothing AndAlso CasillaTexto.Text <> "" Then
 						strSQL += " AND (TB_DEPO_CAB.COD_TERCERO LIKE " & _Sesion.Db.SQL.PonComillas("%" & CasillaTexto.Text & "%") & " OR " & _ST.Core.Empresa.TablaTerceros & ".NOMBRE LIKE " & _Sesion.Db.SQL.PonComillas("%" & CasillaTexto.Text & "%") & ")"
 					End If
-					Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, strSQL, "Seleccione cliente", True)
+					Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, strSQL, "Seleccione cliente", Multiseleccion)
 				Catch ex As Exception
 					Call MostrarError(ex)
 					Return ""
