@@ -216,7 +216,7 @@ Partial Public Class Doc
                     MsgBox("Voy a facturar los saldos a fecha de fra " & Format(FechaFra, "d"))
                 End If
 
-                ' UltimaLinea is passed by value, so lines written for balances do not change
+                ' UltimaLinea is passed by reference, so lines written for balances advance
                 ' Linea in this method.
                 If FacturaSaldosDeposito(CodFra, FechaFra, CodTercero, CodCentro, TipoTercero, FechaSaldos, FechaFacturadoHasta, Linea, Rg, Divisa, UsarPesoBruto) Then
                     ' A Linea of 0 leaves the invoice unfinished: FACTURADO_HASTA is not set and
@@ -263,7 +263,7 @@ Partial Public Class Doc
         ''' (PERIOCIDAD&lt;&gt;0) of this customer, centre and type. Each article gets one line per
         ''' tariff.
         ''' </summary>
-        Private Shared Function FacturaSaldosDeposito(CodFra As String, FechaFra As DateTime, CodTercero As String, CodCentro As String, TipoTercero As String, FechaSaldos As DateTime, FacturarHasta As DateTime, UltimaLinea As Integer, RegIva As String, Divisa As String, UsarPesoBruto As Boolean) As Boolean
+        Private Shared Function FacturaSaldosDeposito(CodFra As String, FechaFra As DateTime, CodTercero As String, CodCentro As String, TipoTercero As String, FechaSaldos As DateTime, FacturarHasta As DateTime, ByRef UltimaLinea As Integer, RegIva As String, Divisa As String, UsarPesoBruto As Boolean) As Boolean
             'Buscará los saldos al CodTercero/CodDepoE a FechaSaldos
 
             Dim Res As Boolean
@@ -322,6 +322,8 @@ Partial Public Class Doc
                         Dim NombreTa As String
                         Dim Precio As Double
                         For Each drD As DataRow In TDepo.Rows
+                            Precio = 0
+                            Cantidad = 0
 
                             Dim Porc As Double = _Sesion.Db.A_Double(drD("PORC_VALOR"))
                             Dim CodIva As String = drD("CodIva").ToString
@@ -359,6 +361,8 @@ Partial Public Class Doc
                                                     ' in place.
                                                     Exit Function
                                                 End If
+                                                NombreTa = NombreTa & " (" & Porc & "% de " & Precio & ")"
+                                                Precio = Precio * Porc / 100
                                             End If
                                         End If
                                     Else
