@@ -2,6 +2,7 @@ Imports SW
 Imports StrExtensiones.Extensiones
 Imports StrTrazabilidad.ModGlobal
 Imports System.IO
+Imports System.Collections.Generic
 Imports StrTrazabilidad.StrT.Doc.Buzon
 Imports StrTrazabilidad.StrT.Datos
 
@@ -34,6 +35,7 @@ Partial Friend Class Edi
             Dim NumCentrosLin As Integer
             Dim PrecioCompra As Double
             Dim PrecioArchivo As Double
+            Dim DatosPedido As New Dictionary(Of String, String())
 
             ' Any non-zero value makes the price read from the file replace the price returned by
             ' the item lookup.
@@ -111,6 +113,7 @@ Partial Friend Class Edi
                         FechaED = Format(DateAndTime.Now, "d")
                         Fecha0 = FechaED
                     End If
+                    If Not IsDate(FechaED) Then FechaED = Fecha0
 
                     Dim CodClienteFact As String = Trim(Mid(R, 146 + 1, 17))
                     Dim CodClienteDestino As String = Trim(Mid(R, 163 + 1, 17))
@@ -167,6 +170,7 @@ Partial Friend Class Edi
 
                     CodTarifa = CodCentroCli
                     If CodDivisa = "" Then CodDivisa = _ST.Core.Empresa.Moneda
+                    DatosPedido(Numero0) = New String() {CodCliente, CodCentroCli, CodVendedor, CodDivisa, CodTransportista}
 
                     CodPedido = Numero0 + Fecha
 
@@ -194,7 +198,7 @@ Partial Friend Class Edi
                                 If Not silencio Then Util.DarMensaje("Grabado " + RefPedido)
                                 FLog.NuevaLinea("Grabado pedido buzon " + CodPedido + " Pedido: " + RefPedido + " Fecha: " + Fecha0 + " Cliente:" + CodCliente + "-" + CodCentroCli)
                             Else
-                                MsgBox("Error al grabar cabecera buzon " + CodProveedorLote)
+                                If silencio Then FLog.NuevaLinea("Error al grabar cabecera buzon " + CodProveedorLote) Else MsgBox("Error al grabar cabecera buzon " + CodProveedorLote)
                                 FLog.NuevaLinea("ERROR GRABANDO CABECERA " + Numero0 + Fecha)
                             End If
                         Next
@@ -237,6 +241,10 @@ Partial Friend Class Edi
                         If Numero0.Length > 7 Then Numero0 = Numero0.Substring(Numero0.Length - 7)
                         Dim NumeroLinea As Integer = Mid(R, 1 + 8, 5).A_Integer
                         Dim IdArticulo As String = Trim(Mid(R, 1 + 13, 17))
+                        Dim DatosCab As String() = Nothing
+                        If DatosPedido.TryGetValue(Numero0, DatosCab) Then
+                            CodCliente = DatosCab(0) : CodCentroCli = DatosCab(1) : CodVendedor = DatosCab(2) : CodDivisa = DatosCab(3) : CodTransportista = DatosCab(4)
+                        End If
                         Dim EanArticulo As String = Trim(Mid(R, 1 + 46, 35))
                         Dim RefFA As String = Trim(Mid(R, 81 + 1, 35))
                         Dim CodArticuloTA As String = ""
@@ -359,6 +367,7 @@ Partial Friend Class Edi
 
                                 ' Picks the header code whose centre matches this quantity's
                                 ' centre.
+                                CodLineaNumero = ""
                                 For I = 1 To NumCentros
                                     If CodCentro(I) = CodCentroCli Then CodLineaNumero = CodPedidoCentro(I)
                                 Next
@@ -373,6 +382,8 @@ Partial Friend Class Edi
                                     ' remaining centres. The lookup may also change PrecioCompra.
                                     If CodArticuloTA = "" Then
                                         If Not DimeArticuloPrecio(RefFA, FLog, IdArticulo, CodArticuloTA, DescArticulo, CodCliente, CodCentroCli, EanArticulo, PrecioCompra, True, CodTransportista, CodVendedor, CantidadBulto, CantidadUnidades, CodDivisa, Observaciones, silencio) Then Cancelar = True
+                                        If Articulos.DimeValorCampo(CodArticuloTA, "UD_EXPED") = "KG" Then UDMedida = "KGM"
+                                        If UDMedida = "KGM" Then CantidadBulto = 0 : CantidadUnidades = Cant
                                     End If
                                     If BorrarUnidadMedida Then
                                         PrecioCompra = PrecioArchivo
@@ -399,7 +410,7 @@ Partial Friend Class Edi
                                 CodCentroCli = "0"
                             End If
 
-                            If Not DimeArticuloPrecio(RefFA, FLog, IdArticulo, CodArticuloTA, DescArticulo, CodCliente, CodCentroCli, EanArticulo, PrecioCompra, True, CodTransportista, CodVendedor, CantidadBulto, CantidadUnidades, CodDivisa, Observaciones, False) Then Cancelar = True
+                            If Not DimeArticuloPrecio(RefFA, FLog, IdArticulo, CodArticuloTA, DescArticulo, CodCliente, CodCentroCli, EanArticulo, PrecioCompra, True, CodTransportista, CodVendedor, CantidadBulto, CantidadUnidades, CodDivisa, Observaciones, silencio) Then Cancelar = True
 
                             If BorrarUnidadMedida Then
                                 PrecioCompra = PrecioArchivo
@@ -421,6 +432,7 @@ Partial Friend Class Edi
                                 Dim Msg As String = "Error al grabar línea " & IdArticulo & "-" & Cant
                                 If Not silencio Then MsgBox(Msg)
                                 FLog.NuevaLinea(Msg)
+                                Cancelar = True
                             End If
                         End If
                     End If
