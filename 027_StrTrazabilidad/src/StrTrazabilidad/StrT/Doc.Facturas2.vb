@@ -198,7 +198,7 @@ Partial Public Class Doc
                     If Caja = "" Then Exit Function
                     ' The balance must be read before the INSERT, or the new row would be counted
                     ' in its own SALDO.
-                    Saldo = Doc.Fra.Caja.DimeSaldo(Caja)
+                    If Not LeerSaldo(Caja, Saldo) Then Exit Function
                     Saldo = Saldo + Importe
 
                     SalAux = "INSERT INTO TB_MOVIMIENTOS_CAJA () VALUES ()"
@@ -251,6 +251,14 @@ Partial Public Class Doc
                 End Try
 
             End Function
+
+            ' Same query as DimeSaldo, but a failed query returns False instead of a balance of 0.
+            Private Shared Function LeerSaldo(ByVal Caja As String, ByRef Saldo As Double) As Boolean
+                Dim Dt As DataTable = _Sesion.Db.DataTable("SELECT SALDO FROM TB_MOVIMIENTOS_CAJA WHERE COD_CAJA=" & _Sesion.Db.SQL.PonComillas(Caja) & " ORDER BY FECHA DESC")
+                If Dt Is Nothing Then Return False
+                Saldo = If(Dt.Rows.Count = 0, 0, _Sesion.Db.A_Double(Dt.Rows(0)(0)))
+                Return True
+            End Function
         End Class
 
 
@@ -269,13 +277,14 @@ Partial Public Class Doc
             ''' </summary>
             Public Shared Function Nuevo(ByVal EsCompra As Boolean, ByVal CodFra As String) As Boolean
                 Try
-                    Dim F As New FFraVencimiento
+                    Using F As New FFraVencimiento
                     F.z_CodFra = CodFra
                     F.z_EsCompra = EsCompra
                     F.z_NumeroVencimiento = 0
                     If F.ShowDialog() = DialogResult.OK Then
                         Return True
                     End If
+                    End Using
 
                 Catch ex As Exception
                     SW.Util.MostrarError(ex)
@@ -284,13 +293,14 @@ Partial Public Class Doc
 
             Public Shared Function Editar(ByVal EsCompra As Boolean, ByVal CodFra As String, ByVal NumeroVencimiento As Integer) As Boolean
                 Try
-                    Dim F As New FFraVencimiento
+                    Using F As New FFraVencimiento
                     F.z_CodFra = CodFra
                     F.z_EsCompra = EsCompra
                     F.z_NumeroVencimiento = NumeroVencimiento
                     If F.ShowDialog() = DialogResult.OK Then
                         Return True
                     End If
+                    End Using
 
                 Catch ex As Exception
                     SW.Util.MostrarError(ex)
@@ -311,6 +321,7 @@ Partial Public Class Doc
                     ' Calcular runs only after the delete succeeds.
                     If _Sesion.Db.EjecutarSql(sSql) Then
                         Calcular(EsCompra, CodFra, False)
+                        Return True
                     Else
                         MsgBox("Error borrando vencimiento")
                     End If
