@@ -47,7 +47,7 @@ Partial Public Class Doc
                     ' 250 to 300 a line at 250 is taken and one at 300 is not.
                     If (PesoHasta <> 0 Or PesoDesde <> 0) Then
                         Sql &= " And PesoNetoConOreo>=" & _Sesion.Db.SQL.A_Numero(PesoDesde)
-                        Sql &= " And PesoNetoConOreo<" & _Sesion.Db.SQL.A_Numero(PesoHasta)
+                        If PesoHasta <> 0 Then Sql &= " And PesoNetoConOreo<" & _Sesion.Db.SQL.A_Numero(PesoHasta)
                     End If
 
                     Dim d As Object() = _Sesion.Db.DimeValorCampos(Sql)
@@ -146,7 +146,7 @@ Partial Public Class Doc
                     Dim IdLista As Integer = 0
                     Dim Linea As Integer = 0
                     Dim IdElem As String = ""
-                    If Not DimeDatosDadoOrden(OrdenMatanza, IdLista, Linea, IdElem) Then Exit Try
+                    If Not DimeDatosDadoOrden(OrdenMatanza, IdLista, Linea, IdElem, New Date(Now.Year, Now.Month, 1)) Then Exit Try
 
                     ' "D" (conformed) lots are locked. Only "E" falls through to continue.
                     Select Case DimeValorCampo(IdLista, "Estado").ToUpper
@@ -266,7 +266,7 @@ Partial Public Class Doc
                     If Not d Is Nothing Then
                         Sql = "UPDATE MV_Partidas SET"
                         Sql &= " N_Animales=" & _Sesion.Db.SQL.A_Numero(_Sesion.Db.A_Integer(d(0)))
-                        Sql &= ",NetoDecomisado=" & _Sesion.Db.SQL.A_Numero(_Sesion.Db.A_Integer(d(1)))
+                        Sql &= ",NetoDecomisado=" & _Sesion.Db.SQL.A_Numero(_Sesion.Db.A_Double(d(1)))
 
                         Sql &= ",PesoNeto_SD=" & _Sesion.Db.SQL.A_Numero(_Sesion.Db.A_Double(d(2)))
                         Sql &= ",PesoNeto=" & _Sesion.Db.SQL.A_Numero(_Sesion.Db.A_Double(d(3)))
@@ -404,6 +404,7 @@ Partial Public Class Doc
                                 ' date before the line gets ProgramaCalidad=1.
                                 _Sesion.Db.EjecutarSql(Sql)
                                 DarMensaje("CALIDAD!!")
+                                Return True
                             Else
                                 'No entra menos de 3 meses antes de su entrada en sacrificio
                                 Return False
