@@ -237,7 +237,13 @@ Namespace StrTrazabilidad.StrT
 				   {Valor}, TablaC) Then
 					' OJO! Es necesario gestionar la actualización de los datos en la fila asociada al documento
 					If Not _DRC Is Nothing Then
-						_DRC.Item(Campo) = Valor
+						If Valor = "" Then
+							_DRC.Item(Campo) = DBNull.Value
+						ElseIf Valor.Length >= 2 AndAlso Valor.StartsWith("'") AndAlso Valor.EndsWith("'") Then
+							_DRC.Item(Campo) = Valor.Substring(1, Valor.Length - 2).Replace("''", "'")
+						Else
+							_DRC.Item(Campo) = Valor
+						End If
 					End If
 					Return True
 				End If
