@@ -207,6 +207,7 @@ Namespace StrTrazabilidad.StrT
                                 ' False.
                                 Dim aLinea(300) As String
                                 Dim aNumLinea(300) As Integer
+                                Dim EanCentro As String = ""
 
                                 For Each Reg As DataRow In T.Rows
                                     Dim TipoTercero As String = Reg.Item("TIPO_TERCERO").ToString
@@ -215,15 +216,14 @@ Namespace StrTrazabilidad.StrT
 
                                     Sql = "SELECT SIGES_NMLINEA FROM " & _ST.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodPedido) & " AND COD_ARTICULO=" & _Sesion.Db.SQL.PonComillas(CodArticulo)
                                     Cmp = _Sesion.Db.DimeValorCampos(Sql)
-                                    Dim numLinea As Integer
-                                    ' numLinea has no initializer inside the loop, so in VB it
-                                    ' keeps the previous row's value when no line matches. It is 0
-                                    ' only if the first row has no match.
+                                    Dim numLinea As Integer = 0
+                                    ' numLinea is reset for each row, so it is 0 when no line
+                                    ' matches, and that row is not written to LOC.
                                     If Cmp IsNot Nothing Then numLinea = _Sesion.Db.A_Integer(Cmp(0))
 
                                     'dejo bloqueo por si tenemos N líneas para el mismo artículo( lo lógico es que salga 1 línea de cada)
-                                    Dim EanCentro As String = ""
                                     If CodiCentro <> sCentroAnterior Then
+                                        sCentroAnterior = CodiCentro
                                         contLoc = contLoc + 1
                                         EanCentro = Datos.Terceros.Centros.DimeDato(CodTercero, CodiCentro, TipoTercero, "EAN")
                                         If EanCentro = "" Then
@@ -263,9 +263,10 @@ Namespace StrTrazabilidad.StrT
                                     Next
 
                                 Catch ex As Exception
-                                    ' A failure writing LOC is only shown. CAB and EMB are already
-                                    ' written, and LIN generation continues.
+                                    ' A failure writing LOC is shown and the function returns
+                                    ' False. CAB and EMB are already written.
                                     MsgBox(ex.ToString)
+                                    Return False
                                 Finally
                                     swArchivo.Close()
                                 End Try
@@ -376,9 +377,9 @@ Namespace StrTrazabilidad.StrT
             ''' </summary>
             Public Shared Function ImportarConfirmacionRecepcionEdi(Optional ByVal LInfo As Control = Nothing) As Boolean
                 Dim RetValBool As Boolean
+                If LInfo IsNot Nothing AndAlso LInfo.Text <> "" Then Util.DarMensaje("Ya hay una importación en curso") : Return False
                 Try
                     If LInfo IsNot Nothing Then
-                        If LInfo.Text <> "" Then Util.DarMensaje("Ya hay una importación en curso") : Return False
                         LInfo.Text = "Importando..."
                         LInfo.Refresh()
                     End If
