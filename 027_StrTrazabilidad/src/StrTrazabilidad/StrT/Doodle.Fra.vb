@@ -136,8 +136,6 @@ Partial Public Class Doc
                             End If
                         End If
 
-                        TotImpBaseIRPF += BaseIRPF
-
                         ImporteIRPF1 = Format(BaseIRPF * TipoIRPF / 100, NumDec).A_Double
 
                         ' Example in the ordinary regime: net 100.00, VAT 21.00, surcharge 5.20
@@ -238,6 +236,7 @@ Partial Public Class Doc
                                 TotImpIva += ImporteIva1
                                 TotImpRE += ImporteRE1
                                 TotImpIrpf += ImporteIRPF1
+                                TotImpBaseIRPF += BaseIRPF
                                 TotImpLiquido += ImporteTotal1
                                 TotDivPtsBruto += DivPtsBruto
                                 TotDivPtsDesc += DivPtsDesc
