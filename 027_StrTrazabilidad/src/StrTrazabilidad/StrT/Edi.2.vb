@@ -67,7 +67,7 @@ Partial Public Class Doc
 
             ReadOnly Property leidoOk As Boolean
                 Get
-                    _leidoOk = True
+                    Return _leidoOk
 
                 End Get
 
