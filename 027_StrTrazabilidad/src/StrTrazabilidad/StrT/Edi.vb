@@ -152,6 +152,7 @@ Namespace StrTrazabilidad.StrT
                 ' Subtracts this weighing's contribution from its deposit-note line before
                 ' anything is deleted. For example, Bruto 120 and Tara 20 take 1 unit, 100 net,
                 ' 120 gross and the packages off the line.
+                _Sesion.Db.Transaccion("B")
                 If IncrementaLineaDepo(CodDepo, Linea, -1, -Neto, -Bruto, -Bultos) Then
                     ' Processes and the element row are removed only after the line has been
                     ' decremented. On any failure the result is False.
@@ -159,10 +160,12 @@ Namespace StrTrazabilidad.StrT
 
                     Dim Sql As String = "DELETE FROM TB_DEPO_ELEM WHERE ID=" & _Sesion.Db.SQL.PonComillas(IdDepo)
                     If _Sesion.Db.EjecutarSql(Sql, False) Then
-                        Return True
+                        Return _Sesion.Db.Transaccion("C")
                     Else
+                        _Sesion.Db.Transaccion("R")
                     End If
                 Else
+                    _Sesion.Db.Transaccion("R")
                 End If
             End Function
             ''' <summary>
@@ -196,7 +199,7 @@ Namespace StrTrazabilidad.StrT
                         Loop
                     End If
 
-                    ' Placeholder line number. After the commit it is replaced by the note line
+                    ' Placeholder line number. Before the commit it is replaced by the note line
                     ' returned from ActualizaLineaDepo; without ModificarAlbaran it stays 1.
                     Dim NumLineaElem As Integer = 1
                     Dim Sql As String = "INSERT INTO TB_DEPO_ELEM () VALUES ()"
@@ -261,10 +264,14 @@ Namespace StrTrazabilidad.StrT
                                 Return ""
                             End If
                         End If
-                        If _Sesion.Db.Transaccion("C") Then
-                            DarMensaje("Datos grabados")
-                            ' This update runs after the commit, outside the transaction.
-                            If _Sesion.Db.EjecutarSql("UPDATE TB_DEPO_ELEM SET LINEA_E=" & Format(NumLineaElem) & " WHERE ID=" & _Sesion.Db.SQL.PonComillas(NewID), False) Then Return NewID
+                        ' This update runs before the commit, inside the transaction.
+                        If _Sesion.Db.EjecutarSql("UPDATE TB_DEPO_ELEM SET LINEA_E=" & Format(NumLineaElem) & " WHERE ID=" & _Sesion.Db.SQL.PonComillas(NewID), False) Then
+                            If _Sesion.Db.Transaccion("C") Then
+                                DarMensaje("Datos grabados")
+                                Return NewID
+                            End If
+                        Else
+                            _Sesion.Db.Transaccion("R")
                         End If
                     Else
                         _Sesion.Db.Transaccion("R")
