@@ -179,7 +179,7 @@ Partial Public Class Doc
                         Sql = Sql & " AND SERIE=" & _Sesion.Db.SQL.PonComillas(Serie)
                         Sql = Sql & " AND COD_TERCERO=" & _Sesion.Db.SQL.PonComillas(CodCliente)
                         Sql = Sql & " AND REF_TERCERO IS NOT NULL"
-                        Sql = Sql & " ORDER BY REF_TERCERO DESC"
+                        Sql = Sql & " ORDER BY LEN(REF_TERCERO) DESC, REF_TERCERO DESC"
 
                         Dim FilaC() As Object = _Sesion.Db.DimeValorCampos(Sql)
 
