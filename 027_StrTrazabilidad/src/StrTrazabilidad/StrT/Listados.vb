@@ -42,6 +42,7 @@ Public Class Listados
                                                               , formPadre)
 
         End If
+        Return True
 
     End Function
 
