@@ -28,6 +28,7 @@ Partial Public Class Operaciones
                                 Dim dtSel As DataTable = DorraLor.XtraGridManager.MostrarGrid_Seleccion("Seleccione PEDIDO", dt, "", False, "", "", False, FilaSel)
                                 If dtSel Is Nothing OrElse dt.Rows.Count = 0 Then
                                     Util.DarMensaje("Cancelado")
+                                    Return False
                                 Else
                                     codPedido = dtSel.Rows(0)(0).ToString
                                 End If
@@ -43,11 +44,12 @@ Partial Public Class Operaciones
             End If
             ' This is also reached when no receipt was found, in which case the screen gets an
             ' empty code. It returns True only when the screen is not cancelled.
-            Dim f As New FReclasificacion(codPedido)
-            If f.ShowDialog = DialogResult.Cancel Then
-            Else
-                Return True
-            End If
+            Using f As New FReclasificacion(codPedido)
+                If f.ShowDialog = DialogResult.Cancel Then
+                Else
+                    Return True
+                End If
+            End Using
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
@@ -472,14 +474,15 @@ Partial Public Class Operaciones
         End Function
         Public Shared Function IniciarEntrada(ByVal Etapa As String, Optional ByVal FinalizarAlCerrar As Boolean = False) As Boolean
             Try
-                Dim f As New FProcesoES
-                f.Etapa = Etapa
-                ' E marks an entry for the stage, and IniciarSalida passes S for an exit.
-                ' Otherwise the two calls are the same.
-                f.Tipo_E_S = "E"
-                f.FinalizarAlCerrar = FinalizarAlCerrar
-                f.ShowDialog()
-                Return True
+                Using f As New FProcesoES
+                    f.Etapa = Etapa
+                    ' E marks an entry for the stage, and IniciarSalida passes S for an exit.
+                    ' Otherwise the two calls are the same.
+                    f.Tipo_E_S = "E"
+                    f.FinalizarAlCerrar = FinalizarAlCerrar
+                    f.ShowDialog()
+                    Return True
+                End Using
             Catch ex As Exception
                 Util.MostrarError(ex, "")
             End Try
