@@ -27,6 +27,7 @@ Partial Public Class Datos
                     ' MDI child.
                     If VentanaPadre Is Nothing Then
                         oForm.ShowDialog()
+                        oForm.Dispose()
                     Else
                         Dim cTag As String = "TERCEROS"
                         ' The "TERCEROS" tag identifies an open list, so a second call while one
@@ -36,8 +37,11 @@ Partial Public Class Datos
                             oForm.WindowState = Windows.Forms.FormWindowState.Maximized
                             oForm.MdiParent = VentanaPadre
                             oForm.Show()
+                        Else
+                            oForm.Dispose()
                         End If
                     End If
+                    Return True
                 End If
             Catch ex As Exception
                 MostrarError(ex)
@@ -205,6 +209,7 @@ Partial Public Class Datos
                                 Next
                             End If
                         End If
+                        Return True
                     End If
                 Catch ex As Exception
                     MostrarError(ex)
@@ -358,12 +363,14 @@ Partial Public Class Datos
                 Dim oForm As FContacto
 
                 Try
-                    oForm = New FContacto
-                    oForm._CodTercero = CodTercero
-                    oForm._CodCentro = CodCentro
-                    oForm._TipoTercero = CodTipo
-                    oForm._CodContacto = CodContacto
-                    oForm.ShowDialog()
+                    If _ST.Core.Permisos.TienePermisos(_ST.Core.Identificacion.Perfil, "TERCEROS_EDITAR", True) = True Then
+                        oForm = New FContacto
+                        oForm._CodTercero = CodTercero
+                        oForm._CodCentro = CodCentro
+                        oForm._TipoTercero = CodTipo
+                        oForm._CodContacto = CodContacto
+                        oForm.ShowDialog()
+                    End If
 
                 Catch ex As Exception
                     MostrarError(ex)
