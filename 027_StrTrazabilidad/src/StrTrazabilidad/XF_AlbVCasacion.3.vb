@@ -137,6 +137,7 @@ Partial Public Class XF_AlbVCasacion
                 sql += condInicial
 
                 If ChIncluirEnvases.Checked Then
+                    If ChSoloEnvasesEdi.Checked Then sql += " AND (COALESCE(A.EsEnvase,0)=0 OR TC.CODIGO IS NOT NULL)"
                 Else
                     ' Articles missing from ARTICULOS are treated as products here, because the
                     ' LEFT JOIN leaves EsEnvase NULL.
@@ -181,7 +182,7 @@ Partial Public Class XF_AlbVCasacion
                 ProgressBarC.Refresh()
                 Dim drEdi As DataRow = _gridCabEdi.GridV.GetDataRow(index)
                 Dim id As String = drEdi.Field(Of String)("IdCabecera")
-                Dim numPedido As String = drEdi.Field(Of String)("NumPedido")
+                Dim numPedido As String = If(drEdi.Field(Of String)("NumPedido"), "")
                 Dim numAlb As String = drEdi.Field(Of String)("NumAlbaran")
                 pedidos(index) = numPedido
                 Dim casado As Boolean = False
