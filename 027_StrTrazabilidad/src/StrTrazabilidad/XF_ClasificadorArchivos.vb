@@ -129,7 +129,7 @@ Friend Class XF_ClasificadorArchivos
                 Dim nombreArchivo As String = System.IO.Path.GetFileName(nombreArchivoOrigen)
 
                 'Te lo copio para tener una copia de seguridad
-                Dim nombreArchivoDestino As String = TRutaArchivos.Text & "\Bak\" & Format(Now, "yyyyMMddHHmmss") & "_" & nombreArchivo
+                Dim nombreArchivoDestino As String = System.IO.Path.GetDirectoryName(nombreArchivoOrigen) & "\Bak\" & Format(Now, "yyyyMMddHHmmss") & "_" & nombreArchivo
                 ' File.Move does not overwrite. The backup name carries the time only to the
                 ' second, so a same-named file arriving within that second replaces the earlier
                 ' copy.
@@ -259,8 +259,8 @@ Friend Class XF_ClasificadorArchivos
             ' Watcher events arrive on a worker thread. Invoke repeats this call with the same
             ' text on the UI thread, where the controls of both forms are touched.
             If ListaLog.InvokeRequired Then
-                Dim x As New AddItemCallBack(AddressOf NuevoLog)
-                Me.Invoke(x, New Object() {(texto)})
+                Dim x As New Func(Of String, Boolean)(AddressOf NuevoLog)
+                Return CBool(Me.Invoke(x, New Object() {(texto)}))
             Else
                 ListaLog.Items.Insert(0, d)
 
