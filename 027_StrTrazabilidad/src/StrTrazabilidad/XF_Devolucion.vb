@@ -295,15 +295,15 @@ Public Class XF_Devolucion
                             IdDividido = Id
                         End If
 
-                        ' The location and destination updates are applied to Id. IdDividido is
-                        ' used only for the label.
-                        If _tipoDevolucion = TiposDevoluciones.AlbVDeposito Then ModGlobal._ST.Core.Empresa.ProduccionElementos.CambiarUbicacion(Id, Ubicacion, False, "", "", CodPedido)
+                        ' The location and destination updates are applied to IdDividido, the same
+                        ' element that gets the label.
+                        If _tipoDevolucion = TiposDevoluciones.AlbVDeposito Then ModGlobal._ST.Core.Empresa.ProduccionElementos.CambiarUbicacion(IdDividido, Ubicacion, False, "", "", CodPedido)
                         If _tipoDevolucion = TiposDevoluciones.AlbC Then
                             ' The string "NULL" is passed to clear the pallet code of a returned
                             ' element.
-                            ModGlobal._ST.Core.Empresa.ProduccionElementos.ActualizarId(Id, {"Destino", "COD_PEDIDO_VENTA", "LIN_PEDIDO", "IdMotivo", "COD_PALET"}, {"Devolucion", codPedidoVenta, nreg, IdMotivo, "NULL"})
+                            ModGlobal._ST.Core.Empresa.ProduccionElementos.ActualizarId(IdDividido, {"Destino", "COD_PEDIDO_VENTA", "LIN_PEDIDO", "IdMotivo", "COD_PALET"}, {"Devolucion", codPedidoVenta, nreg, IdMotivo, "NULL"})
                         Else
-                            ModGlobal._ST.Core.Empresa.ProduccionElementos.ActualizarId(Id, {"Destino", "COD_PEDIDO_VENTA", "LIN_PEDIDO"}, {"Almacen", codPedidoVenta, nreg})
+                            ModGlobal._ST.Core.Empresa.ProduccionElementos.ActualizarId(IdDividido, {"Destino", "COD_PEDIDO_VENTA", "LIN_PEDIDO"}, {"Almacen", codPedidoVenta, nreg})
                         End If
 
                         If nueva_etiqueta = False Then
@@ -678,7 +678,7 @@ Public Class XF_Devolucion
 
             If _detalles Is Nothing Then
                 _lineas = Nothing
-                _strGridLineas.VaciarLista()
+                If Not _strGridLineas Is Nothing Then _strGridLineas.VaciarLista()
                 _strGridDetalle.VaciarLista()
                 LNReg.Text = "0"
             Else
