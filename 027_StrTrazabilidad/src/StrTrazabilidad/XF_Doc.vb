@@ -24,9 +24,10 @@ Public Class XF_Doc
           AzulOs = Color.Black
       End Select
 
-      Dim fuente As New Font("Arial Black", 30, FontStyle.Bold)
+      Using fuente As New Font("Arial Black", 30, FontStyle.Bold)
 
-      SL.Dibujo.RellenaEfectoGradiente(e.Graphics, e.Graphics.ClipBounds, AzulCl, AzulOs, Drawing2D.LinearGradientMode.Vertical, z_Docu.NombreTipoDocumento, 0, 0, fuente, Nothing)
+        SL.Dibujo.RellenaEfectoGradiente(e.Graphics, e.Graphics.ClipBounds, AzulCl, AzulOs, Drawing2D.LinearGradientMode.Vertical, z_Docu.NombreTipoDocumento, 0, 0, fuente, Nothing)
+      End Using
 
     Catch ex As Exception
 
