@@ -394,7 +394,7 @@ Partial Public Class XF_Escandallo
 
             'estas funciones se tienen que poder hacer desde cualquier punto
             If _ST.Core.Sistema.EsAdministrador(False, "") Then
-                Dim FormatoImpresion As String = Me.TFormatoImpresion.EditValue.ToString()
+                Dim FormatoImpresion As String = Sl.Datos.A_Texto(Me.TFormatoImpresion.EditValue)
                 If FormatoImpresion <> "" Then
                     StrTrazabilidad.StrT.Informes.Iniciar(FormatoImpresion, Me.ParentForm)
                 End If
