@@ -32,12 +32,13 @@ Partial Public Class XF_Expediciones
     End Sub
 
     ''' <summary>
-    ''' Errors while refreshing after a route change are ignored.
+    ''' Errors while refreshing after a route change are shown to the user.
     ''' </summary>
     Private Sub TRuta_EditValueChanged(sender As Object, e As EventArgs) Handles TRuta.EditValueChanged
         Try
             Rellenar()
         Catch ex As Exception
+            MostrarError(ex)
         End Try
     End Sub
 
@@ -398,6 +399,7 @@ Partial Public Class XF_Expediciones
         Try
             RellenaLista()
         Catch ex As Exception
+            MostrarError(ex)
         End Try
     End Sub
 
