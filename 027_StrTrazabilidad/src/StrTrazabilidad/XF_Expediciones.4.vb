@@ -228,6 +228,7 @@ Partial Public Class XF_Expediciones
         Try
             _ST.Core.Empresa.Docs.AlbV.WinPantallaExpedicionLector(CodDocActual(False), False)
         Catch ex As Exception
+            Util.MostrarError(ex)
         End Try
     End Sub
     Private Sub BInventario_Click(sender As Object, e As EventArgs) Handles BInventario.Click
@@ -312,6 +313,7 @@ Partial Public Class XF_Expediciones
             Dim texto As String = ""
             StrT.Datos.Produccion.ExpedicionPesaje(coPedido, SoloPesar, texto, TFecha.Text)
         Catch ex As Exception
+            Util.MostrarError(ex)
         End Try
     End Sub
 
@@ -533,6 +535,7 @@ Partial Public Class XF_Expediciones
         Try
             _ST.Core.Empresa.Docs.AlbV.WinPantallaExpedicionCanales(CodDocActual(False))
         Catch ex As Exception
+            Util.MostrarError(ex)
         End Try
     End Sub
 
