@@ -426,9 +426,13 @@ Partial Class FDocs
     Try
       Dim z_Config As DrameZa.ControlImpresion.ConfiguracionImpresion = Nothing
       If _PSettings IsNot Nothing Then z_Config.Impresora = _PSettings.PrinterName
+      Dim z_Procesados As New System.Collections.Generic.List(Of Integer)
       For i As Integer = 0 To Me.StrGr.StrGr.SelectedRows.Count - 1
         Dim z_Id As Integer = Me.StrGr.ValorI(0, Me.StrGr.StrGr.SelectedRows(i).Index)
-        If z_Id <> 0 Then StrTrazabilidad.StrT.Doc.Imprimir(z_TipoDoc, z_Id, z_Config)
+        If z_Id <> 0 AndAlso Not z_Procesados.Contains(z_Id) Then
+          z_Procesados.Add(z_Id)
+          StrTrazabilidad.StrT.Doc.Imprimir(z_TipoDoc, z_Id, z_Config)
+        End If
       Next
     Catch ex As Exception
       SW.Util.MostrarError(ex, "")
