@@ -222,4 +222,22 @@ Public Class FichaElementoTests
         End Using
     End Sub
 
+    ' The traceability tab: the cutting plant's registry (NRS despiece) shows its own column, and a
+    ' registry typed there is saved to it while the cutting country stays.
+    <Fact>
+    Public Sub Editar_ElNrsDeDespiece_SeMuestraYGrabaEnSuColumna()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("UPDATE ELEM_RECEPCION SET PAIS_DESPIECE='ES', NRS_DESPIECE='10.0123/M' WHERE ID='" & IdElem & "'")
+            Dim visto As String = ""
+            Editar(b, Sub(f)
+                          visto = Ctrl(f, "TextBox8").Text & "|" & Ctrl(f, "TextBox7").Text
+                          Ctrl(f, "TextBox8").Text = "10.0456/M"
+                          Base027.Clic(Base027.Ctl(f, "BAceptar"))
+                      End Sub)
+            Assert.True("10.0123/M|ES" = visto, visto & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("ES|10.0456/M", b.Valor("SELECT PAIS_DESPIECE || '|' || NRS_DESPIECE FROM ELEM_RECEPCION WHERE ID='" & IdElem & "'"))
+        End Using
+    End Sub
+
 End Class

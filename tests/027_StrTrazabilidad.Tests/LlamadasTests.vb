@@ -149,4 +149,45 @@ Public Class LlamadasTests
         End Using
     End Sub
 
+    ' A group run answered "not all went well" and "print them again": the labelled mark is cleared on
+    ' the lines of this run only; the line of another order, labelled by another station while the
+    ' question was up, keeps its mark.
+    <Fact>
+    Public Sub EtiquetasDePreparacion_VolverASacar_NoLimpiaLasDeOtroPuesto()
+        Using b As New Base027
+            Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "prep-" & Guid.NewGuid.ToString("N"))
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W93L'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W93L', 'Lomo W93')")
+                b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO IN ('W93A','W93Z')")
+                b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, COD_TERCERO, NOMBRE_TERCERO, FECHA_ENTREGA) VALUES ('W93A', 'W93C', 'Cliente W93', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & "), ('W93Z', 'W93D', 'Bar W93', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & ")")
+                b.Sql("DELETE FROM TB_ELEM_PEDIDO WHERE COD_PEDIDO IN ('W93A','W93Z')")
+                b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, Peso, UDS) VALUES ('W93A', 1, 'W93L', 5, 1), ('W93Z', 1, 'W93L', 3, 1)")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='W93PRE'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_PICKING) VALUES ('W93PRE', 'Preparación', '^XA^FD{CLIENTE} {CodArticulo} {NETO}^FS^XZ', 1)")
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                Base027.Clic(Base027.Ctl(m, "GenerarEtiquetasArticulosAPrepararMenuItem"))
+                Dim f = Base027.Abierto("FExpeSalaEti")
+                DirectCast(Base027.Ctl(f, "TabC"), TabControl).SelectedIndex = 1
+                Escribir(f, "TPedidoDesde", "W93A")
+                Escribir(f, "TPedidoHasta", "W93A")
+                SW.Form.Control.Combo.Situar(Base027.Ctl(f, "CoEtiqueta"), "W93PRE")
+                b.Dialogos.Acciones("MessageBoxForm") = Sub(x)
+                                                            b.Sql("UPDATE TB_ELEM_PEDIDO SET ETI_PREP=" & b.ST.Core.dbE.SQL.A_Fecha(Now.AddMinutes(1)) & " WHERE COD_PEDIDO='W93Z'")
+                                                            b.Dialogos.Respuesta = DialogResult.Yes
+                                                            x.DialogResult = DialogResult.No
+                                                            x.Close()
+                                                        End Sub
+                Base027.Clic(Base027.Ctl(f, "TSB_SacarEtiquetas"))
+                Base027.Pausa(500)
+                Assert.True(b.Dialogos.Vistos.Any(Function(v) v.Contains("REGISTROS AFECTADOS")), String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM TB_ELEM_PEDIDO WHERE COD_PEDIDO='W93Z' AND ETI_PREP IS NOT NULL"))
+                f.Close()
+            Finally
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
 End Class

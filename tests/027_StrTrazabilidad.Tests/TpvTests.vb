@@ -111,4 +111,22 @@ Public Class TpvTests
         End Using
     End Sub
 
+    ' Credit notes for one customer (Cliente) when the order of its scanned element is not found: the
+    ' one message said, and the element is taken off the list, so the run ends.
+    <Fact>
+    Public Sub Devolucion_AbonoDeUnClienteSinAlbaran_AvisaUnaVezYLaQuita()
+        Using b As New Base027
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='EDEV000002'")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, COD_PEDIDO_VENTA, COD_CLIENTE, NUM_BULTOS, PrecioVenta) VALUES ('EDEV000002', 'ATP1', 21, 0.5, 'PV-NOHAY', 'CTPV', 1, 7.5)")
+            Dim f = b.Mostrar(New StrTrazabilidad.FDevolucion)
+            Escribir(f, "TId", "EDEV000002")
+            Base027.Llamar(f, "TId_KeyDown", Base027.Ctl(f, "TId"), New KeyEventArgs(Keys.Enter))
+            DirectCast(Base027.Ctl(f, "OCliente_1"), RadioButton).Checked = True
+            Escribir(f, "TCliente", "CTPV")
+            Base027.Clic(Base027.Ctl(f, "BGenerarAbonos"))
+            Assert.True(1 = b.Dialogos.Vistos.Where(Function(v) v.Contains("PV-NOHAY")).Count, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(0, DirectCast(Base027.Ctl(f, "LV"), ListView).Items.Count)
+        End Using
+    End Sub
+
 End Class
