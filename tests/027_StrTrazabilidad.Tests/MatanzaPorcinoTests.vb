@@ -252,6 +252,19 @@ Public Class MatanzaPorcinoTests
         End Using
     End Sub
 
+    ' Clasificación of a lot planned with one guide and farm: the weighed carcass is stored
+    ' with that guide and farm.
+    <Fact>
+    Public Sub Clasificacion_CanalGuardaLaGuiaYExplotacionDeLaPartida()
+        Using b As New Base027
+            Linea(b)
+            b.Sql("UPDATE TB_MATANZA_PLANIF SET Guia='G71', Explotacion='ES0710000001' WHERE PROVEEDOR='GP71'")
+            Clasificacion(b, Sub(w) Base027.Clic(Base027.Ctl(w, "BClasificacion")))
+            Dim canal = b.Valor("SELECT COALESCE(Guia,'') || '|' || COALESCE(Explotacion,'') FROM " & b.ST.Core.Empresa.MatP.TablaMatanza & " WHERE COD_TERCERO='GP71'")
+            Assert.True(canal = "G71|ES0710000001", canal & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
     ' Clasificación listening to the line's controller: a carcass's weight and class is answered
     ' OK, a bad frame ER, and the repeat RP, whose reprint shows its box for longer than the
     ' listener's 5 seconds, ORP once the box is answered.
