@@ -194,6 +194,34 @@ Public Class MatanzaPorcinoTests
         End Using
     End Sub
 
+    ' Matanza › Porcino › Liquidaciones, an exported settlement: the list follows the export
+    ' filter as it is switched, leaving it out of the pending ones and showing it among the exported.
+    <Fact>
+    Public Sub Liquidaciones_FiltroDeExportacionRehaceLaLista()
+        Using b As New Base027
+            Try
+                b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='GP89'")
+                b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('GP89', 'Granja GP89', 'A')")
+                b.Sql("DELETE FROM TB_CABLIQ WHERE COD_LIQ='LQ89'")
+                b.Sql("INSERT INTO TB_CABLIQ (COD_LIQ, COD_TERCERO, PARTIDA, FECHA_COMPRA, CH_EXPORTADO) VALUES ('LQ89', 'GP89', 'LP89', " & b.ST.Core.dbE.SQL.A_Fecha(Today) & ", 1)")
+                Dim m = Principal(b)
+                Base027.Clic(Base027.Ctl(m, "MatPLiquidacionesMenuItem"))
+                Dim l = Base027.Abierto("FLiquidaciones")
+                DirectCast(Base027.Ctl(l, "TId"), Control).Text = "LQ89"
+                Dim lv = DirectCast(Base027.Ctl(l, "LV"), ListView)
+                Dim vistos As New List(Of String)
+                For Each opcion In {"OExp_0", "OExp_1"}
+                    DirectCast(Base027.Ctl(l, opcion), RadioButton).Checked = True
+                    vistos.Add(opcion & ":" & String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).Where(Function(t) t = "LQ89")))
+                Next
+                Assert.True(String.Join(" ", vistos) = "OExp_0: OExp_1:LQ89", String.Join(" ", vistos) & " / " & String.Join(" / ", b.Dialogos.Vistos))
+                l.Close()
+            Finally
+                b.ST.Modulos.CambiarActivacion("Matanza_Porcino", False, "CLAVE_ACTIVACION")
+            End Try
+        End Using
+    End Sub
+
     ' Supplier GP71, article CER01 and label PG71, the day's planned lot LP71 of 3 on line 1, and
     ' the configuration's parameters given as name=value.
     Private Shared Sub Linea(b As Base027, ParamArray parametros() As String)
