@@ -269,6 +269,22 @@ Public Class ComprasTests
         End Using
     End Sub
 
+    ' Two pieces received on one note line, the second given the line's number (as the weighing
+    ' screen passes it): the line holds the units and kilos of both.
+    <Fact>
+    Public Sub Recepcion_SegundaPiezaEnSuLinea_SumaUnidadesYKilos()
+        Using b As New Base027
+            Datos(b)
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'PS', 'EMP1', '01', '9999', 0, 0, 1)")
+            Dim cod = StrTrazabilidad.StrT.Doc.AlbC.GrabarCabecera(Today, Today, "PRC", "PC1", "", SerieAlbC:="PS")
+            b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'")
+            Dim linea As Integer
+            StrTrazabilidad.StrT.Doc.AlbC.IncrementarLinea(cod, 0, "CANAL", 12.5, Bultos:=1, RespLinea:=linea)
+            Assert.True(StrTrazabilidad.StrT.Doc.AlbC.IncrementarLinea(cod, linea, "CANAL", 10, Bultos:=1), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("1|2|22.5", b.Valor("SELECT COUNT(*) || '|' || CAST(SUM(UD_REAL) AS INT) || '|' || ROUND(SUM(KG_REAL), 1) FROM TB_ALBC_LIN WHERE COD_PEDIDO='" & cod & "'"))
+        End Using
+    End Sub
+
     ' A piece of 12,5 kg received on an order through the element's own insert (its origin id left
     ' empty): the reception's break-down lists its article with its weight.
     <Fact>
