@@ -250,6 +250,42 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    ' A customer whose goods are still held but who has no entry in the period invoiced: the
+    ' invoice charges the balances alone and is finished with its totals.
+    <Fact>
+    Public Sub Factura_SoloSaldosSinEntradasEnElPeriodo_QuedaTotalizada()
+        Using b As New Base027
+            Maestros(b)
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='C6'")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='C6'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO,NOMBRE,COD_TIPO_DEFECTO) VALUES ('C6','Cliente C6','CLI')")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TERCERO,COD_TIPO,COD_CENTRO,NOMBRE) VALUES ('C6','CLI','1','Cliente C6')")
+            ' Storage at 0.10 a kilo for C6.
+            b.Sql("DELETE FROM TB_DEPO_CONC_EVDEBEX WHERE CODIGO='ALS'")
+            b.Sql("INSERT INTO TB_DEPO_CONC_EVDEBEX (CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG,CodIva) VALUES ('ALS','Almacenaje saldos','1',0.1,'G')")
+            If b.Valor("SELECT COUNT(*) FROM D_Tipos_Iva WHERE TipIva='G'") = "0" Then b.Sql("INSERT INTO D_Tipos_Iva (TipIva, Descripcion, P_IVA, P_RE) VALUES ('G', 'General', 21, 5.2)")
+            b.Sql("INSERT INTO TB_DEPO_TARIFA (CODIGO,TIPO_TERCERO,COD_TERCERO,COD_CENTRO,PRECIO_KG,DIVISA) VALUES ('ALS','CLI','C6','1',0.1,'EUR')")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim cod = Entrada(b, m, "C6")
+            ' Entered last month, before the period invoiced, with the storage to charge.
+            b.Sql("UPDATE TB_DEPO_CAB SET FECHA=" & b.ST.Core.dbE.SQL.A_Fecha(Today.AddDays(-40)) & " WHERE COD_DEPO='" & cod & "'")
+            b.Sql("INSERT INTO TB_DEPO_CONC (COD_DEPO,CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG,DIVISA,CodIva) VALUES ('" & cod & "','ALS','Almacenaje saldos','1',0.1,'EUR','G')")
+            ' Depósito › Generación de facturas: customer C6, invoiced today with its balances.
+            b.Dialogos.Acciones("FDepoFact") = Sub(f)
+                                                   DirectCast(Base027.Ctl(f, "TCliente"), Control).Text = "C6"
+                                                   DirectCast(Base027.Ctl(f, "TSerie"), Control).Text = "D"
+                                                   DirectCast(Base027.Ctl(f, "TDesde"), DateTimePicker).Value = Today.AddDays(-1)
+                                                   DirectCast(Base027.Ctl(f, "THasta"), DateTimePicker).Value = Today
+                                                   Base027.Clic(CerradorDialogos.Todos(f).First(Function(c) c.Text = "Generar"))
+                                                   f.Close()
+                                               End Sub
+            Base027.Llamar(m, "GeneraciónDeFacturasToolStripMenuItem_Click", m, EventArgs.Empty)
+            ' The 830 kg gross held (520 + 310) at 0.10: a base of 83.
+            Dim fra = b.Valor("SELECT COUNT(*) || '|' || MAX(CAST(BASE_DIV AS INT)) || '|' || COUNT(FACTURADO_HASTA) FROM TB_CABFACT WHERE COD_TERCERO='C6'")
+            Assert.True(fra = "1|83|1", fra & " / " & String.Join(vbLf, b.Dialogos.Vistos))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Etiqueta_DefinidaEnSuLista_SeImprimeEnLaEtiquetadoraDelPuesto()
         Using b As New Base027
