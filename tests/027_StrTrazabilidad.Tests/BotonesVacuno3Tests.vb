@@ -115,4 +115,16 @@ Public Class BotonesVacuno3Tests
         End Using
     End Sub
 
+    ' A settlement line with a lower weight bound only (from 250 kg, the upper one left at 0)
+    ' counts the lot's animals from that weight up: both carcasses of 290 kg.
+    <Fact>
+    Public Sub Liquidacion_SoloPesoDesde_CuentaLosAnimalesDesdeEsePeso()
+        Using b As New Base027
+            Dim id = Lote(b, "W33L4")
+            Dim calcula = GetType(StrTrazabilidad.StrT.Doc.MatV.Partidas).GetMethod("CalculaFormulaCantidad", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+            Assert.Equal(2.0, CDbl(calcula.Invoke(Nothing, {id, "COUNT(*)", 250.0, 0.0, ""})))
+            Assert.Equal(0.0, CDbl(calcula.Invoke(Nothing, {id, "COUNT(*)", 250.0, 280.0, ""})))
+        End Using
+    End Sub
+
 End Class

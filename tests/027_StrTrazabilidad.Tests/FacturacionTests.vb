@@ -176,4 +176,22 @@ Public Class FacturacionTests
         End Using
     End Sub
 
+    ' A purchase invoice of series LC without reference, made definitive, takes the reference
+    ' after its supplier's highest one in that series: 11 after 9 and 10.
+    <Fact>
+    Public Sub FacturaDeCompraLC_SinReferencia_TomaLaSiguienteDelProveedor()
+        Using b As New Base027
+            GetType(LorvaRa.ModInicio).GetMethod("LeerTablas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+            Dim ejercicio = Today.Year.ToString
+            Dim codigo = Function(n As String) "EMP1~01~" & ejercicio & "~LC~PLC" & n
+            b.Sql("DELETE FROM TB_CABFACTC WHERE COD_TERCERO='PLC'")
+            For Each f In {("9", "'9'"), ("10", "'10'"), ("11", "NULL")}
+                b.Sql("INSERT INTO TB_CABFACTC (COD_FACTURA, EMPRESA, DELEGACION, EJERCICIO, SERIE, COD_TERCERO, FECHA, NUMEROD, BASE_EUR, ESTADO, REF_TERCERO) VALUES ('" & codigo(f.Item1) & "', 'EMP1', '01', '" & ejercicio & "', 'LC', 'PLC', '" & Today.ToString("yyyy-MM-dd") & "', 0, 0, 'P', " & f.Item2 & ")")
+            Next
+            b.Dialogos.Respuesta = DialogResult.Yes
+            StrTrazabilidad.StrT.Doc.Fra.PasarADefinitiva(True, "TB_CABFACTC", codigo("11"))
+            Assert.Equal("11", b.Valor("SELECT REF_TERCERO FROM TB_CABFACTC WHERE COD_FACTURA='" & codigo("11") & "'"))
+        End Using
+    End Sub
+
 End Class
