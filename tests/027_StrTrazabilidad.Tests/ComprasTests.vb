@@ -373,4 +373,48 @@ Public Class ComprasTests
         End Using
     End Sub
 
+    ' The same return with the weight read lowered to 10 of the piece's 12.5 kg before confirming:
+    ' the piece is split, and the part returned (10 kg) leaves the stock with its reason while
+    ' the rest stays.
+    <Fact>
+    Public Sub DevolucionAProveedor_PesoCambiado_LaParteDevueltaLlevaElMotivo()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "alc-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                BorrarLineasPC1(b)
+                Datos(b)
+                b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'A', 'EMP1', '01', '9999', 0, 0, 1), ('AC', 'PD', 'EMP1', '01', '9999', 0, 0, 1)")
+                b.Sql("DELETE FROM TB_MotivosDevolucion WHERE Motivo='ROTO'")
+                b.Sql("INSERT INTO TB_MotivosDevolucion (Motivo, Nombre, COMPRAS) VALUES ('ROTO', 'Envase roto', 1)")
+                Dim motivo = CInt(b.Valor("SELECT IdMotivo FROM TB_MotivosDevolucion WHERE Motivo='ROTO'"))
+                Dim cod = StrTrazabilidad.StrT.Doc.AlbC.GrabarCabecera(Today, Today, "PRC", "PC1", "", SerieAlbC:="PD")
+                StrTrazabilidad.StrT.Doc.AlbC.NuevaLinea(cod, 1, 1, 12.5, 0, 0, 0, "CANAL", "", 4, "", 0)
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE CodPedidoCompra='" & cod & "'")
+                b.ST.Core.Empresa.ProduccionElementos.Nuevo({"ID", "COD_ARTICULO", "Origen", "CodPedidoCompra", "LinPedidoCompra", "PROVEEDOR", "PESO_BRUTO", "TARA", "NUM_BULTOS", "TIPO_PR"}, {"DEV0000000003", "CANAL", "Recepcion", cod, 1, "PC1", 12.5, 0, 1, 0})
+                b.Dialogos.Respuesta = DialogResult.Yes
+                b.Dialogos.Acciones("FAlbCEditar") = Sub(e) e.Close()
+                Dim f = b.Mostrar(New StrTrazabilidad.XF_Devolucion(StrTrazabilidad.XF_Devolucion.TiposDevoluciones.AlbC))
+                DirectCast(Base027.Ctl(f, "SL_MotivoDevolucion"), DorraLor.StrSearchLookupEdit).ValorId = motivo
+                Escribir(f, "TId", "DEV0000000003")
+                Base027.Llamar(f, "TId_KeyDown", f, New KeyEventArgs(Keys.Enter))
+                Escribir(f, "TBruto", "10")
+                Base027.Clic(Base027.Ctl(f, "BConfirmar"))
+                Base027.Clic(Base027.Ctl(f, "BAceptar"))
+                Base027.Pausa(500)
+                Dim elems = b.Valor("SELECT GROUP_CONCAT(CAST(PESO_BRUTO AS INT) || ':' || COALESCE(Destino, '') || ':' || COALESCE(IdMotivo, ''), ' ') FROM (SELECT * FROM ELEM_RECEPCION WHERE CodPedidoCompra='" & cod & "' ORDER BY PESO_BRUTO)")
+                Assert.True(elems = "2:: 10:Devolucion:" & motivo, elems & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                BorrarLineasPC1(b)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
+    ' The lines of PC1's documents, which Datos leaves when it clears their headers, so the codes
+    ' the counters give again start with no lines.
+    Private Shared Sub BorrarLineasPC1(b As Base027)
+        b.Sql("DELETE FROM TB_ALBC_LIN WHERE COD_PEDIDO IN (SELECT COD_PEDIDO FROM " & StrTrazabilidad.StrT.Doc.AlbC.Tabla() & " WHERE COD_TERCERO='PC1')")
+    End Sub
+
 End Class
