@@ -531,7 +531,9 @@ Partial Public Class FAlbVLista
                 sql = sql & " JOIN " & _ST.Core.Empresa.TablaTerceros & " T ON T.COD_TERCERO=C.COD_TERCERO"
             End If
 
-            sql &= " WHERE C.COD_PEDIDO IS NOT NULL AND " & DimeFiltro("C", "L")
+            Dim sf As String = DimeFiltro("C", "L")
+            sql &= " WHERE C.COD_PEDIDO IS NOT NULL"
+            If sf <> "" Then sql &= " AND " & sf
 
             sql = sql & " ORDER BY C.SIGES_CDEJERCI,C.SIGES_CDSERIE,C.SIGES_CDNUMERO"
 
