@@ -107,6 +107,10 @@ Partial Public Class FAlbVLista
                                     If Not Fp Then
                                         If MsgBox("Los albaranes son de distintos clientes. ¿Desea continuar?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                                             CodTerAgrup = InputBox("Código del cliente final", , CodTerAgrup)
+                                            If CodTerAgrup = "" Then
+                                                Cursor.Current = Cursors.Default
+                                                Exit Sub
+                                            End If
                                             Fp = True ' Si vuelve a entrar, no pregunto
                                         Else
                                             Cursor.Current = Cursors.Default
