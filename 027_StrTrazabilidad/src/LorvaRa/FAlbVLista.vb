@@ -308,7 +308,7 @@ Partial Public Class FAlbVLista
             Sql = Sql & " WHERE L.COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodPedidoAgrupado)
             ' Lines whose article has an ORDEN_AGRUPACION for the final client follow that order,
             ' and ties keep their current line order.
-            Sql = Sql & " ORDER BY A.ORDEN_AGRUPACION,L.SIGES_NMLINEA"
+            Sql = Sql & " ORDER BY COALESCE(A.ORDEN_AGRUPACION,L.SIGES_NMLINEA),L.SIGES_NMLINEA"
             Dim DtLin As DataTable = _Sesion.Db.DataTable(Sql, Nothing, "Table", False)
             If DtLin Is Nothing OrElse DtLin.Rows.Count = 0 Then
 
