@@ -418,7 +418,7 @@ Partial Public Class FAlmacen
 
     Private Sub TSB_PT_Elementos_Click(sender As Object, e As EventArgs) Handles TSB_PT_Elementos.Click
         Try
-            If ChTablasAntiguas.Checked Then
+            If ChTablasAntiguas.Visible And ChTablasAntiguas.Checked Then
                 ' With the old-tables option, the listing is delegated to an external command
                 ' built from the filters, and the grid is not used.
                 StrT.Datos.EjecutarScic("/LISTA_PT:EN_ALMACEN:ARTICULO=" & TArticulos.Text & ":UBICA=" & TUbica.Text & ":MARCA=" & TMarca.Text)
