@@ -31,6 +31,26 @@ Public Class AlmacenPagosTests
         End Using
     End Sub
 
+    ' Comprobar cantidades: an element of an article priced by weight takes its net kg as quantity,
+    ' one of an article priced by unit its boxes, each after its own article.
+    <Fact>
+    Public Sub Almacen_ComprobarCantidades_SegunElTipoDePrecioDeCadaArticulo()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO IN ('CQ1','CQ2')")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE, TIPO_PRECIO) VALUES ('CQ1', 'Panceta', 0), ('CQ2', 'Pollo entero', 1)")
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('CQ100000001','CQ200000001')")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, Cantidad, Destino) VALUES ('CQ100000001', 'CQ1', 12, 2, 3, 0, 'Almacen'), ('CQ200000001', 'CQ2', 20, 0, 4, 0, 'Almacen')")
+            b.Dialogos.Acciones("FAlmacen") = Sub(f)
+                                                  DirectCast(Base027.Ctl(f, "TArticulos"), Control).Text = "CQ1;CQ2"
+                                                  Base027.Clic(Base027.Ctl(f, "ComprobarCantidadesMenuItem"))
+                                                  f.Close()
+                                              End Sub
+            StrTrazabilidad.StrT.Datos.Almacen.PantallaLista(Nothing, "")
+            Dim bien = b.Valor("SELECT COUNT(*) FROM ELEM_RECEPCION WHERE (ID='CQ100000001' AND Cantidad=10) OR (ID='CQ200000001' AND Cantidad=4)")
+            Assert.True(bien = "2", b.Valor("SELECT Cantidad FROM ELEM_RECEPCION WHERE ID='CQ100000001'") & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
     ' Remittance 7 pays supplier P84 an effect of 1,234.56 (another of his effects is in no
     ' remittance): the letter mailed to the supplier's treasury contact tells that effect alone.
     <Fact>

@@ -143,6 +143,26 @@ Public Class MaestrosTests
         End Using
     End Sub
 
+    ' A new article through the list's Nuevo gets its date and user of creation; an article already
+    ' there without them keeps them empty.
+    <Fact>
+    Public Sub Articulos_Nuevo_FechaDeAltaSoloEnElNuevo()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO IN ('A904','A905')")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE) VALUES ('A905','Cabeza de lomo')")
+            Dim f = b.Mostrar(New StrTrazabilidad.FArticulosLista)
+            b.Dialogos.Acciones("FArticulosEditar") = Sub(d)
+                                                          Dim e = DirectCast(d, StrTrazabilidad.FArticulosEditar)
+                                                          e.TCodigo.Text = "A904"
+                                                          e.TNombre.Text = "Articulo A904"
+                                                          Base027.Clic(e.BCerrar)
+                                                      End Sub
+            Base027.Clic(f.BArticulosNuevo)
+            Assert.True(b.Valor("SELECT USUARIO_ALTA FROM ARTICULOS WHERE COD_ARTICULO='A904' AND FECHA_ALTA IS NOT NULL") <> "", String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM ARTICULOS WHERE COD_ARTICULO='A905' AND FECHA_ALTA IS NULL AND USUARIO_ALTA IS NULL"))
+        End Using
+    End Sub
+
     ' E: Nueva tarifa makes the tariff (Editar tarifa shows it again), Nuevo on its prices gives an article its price (an unknown
     ' article is refused first), and the tariffs then price that article.
     <Fact>
