@@ -189,9 +189,12 @@ Partial Public Class Doc
                                     End If
 
                                 Else
-                                    MsgBox("Certificado de firma incorrecto")
+                                    MsgBox("Sello de firma incorrecto")
                                     Return False
                                 End If
+                            Else
+                                MsgBox("Certificado de firma incorrecto")
+                                Return False
                             End If
                         Else
                             MsgBox("Certificado o sello de firma digital mal definidos" & vbNewLine &
