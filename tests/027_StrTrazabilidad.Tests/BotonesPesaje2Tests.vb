@@ -104,4 +104,13 @@ Public Class BotonesPesaje2Tests
         End Using
     End Sub
 
+    ' The weighing's lot: a date token closed with "}" takes the date, one left open ("{NOW" with
+    ' no "}") stays as typed.
+    <Fact>
+    Public Sub LoteDePesada_ConFechaSinCerrar_SeQuedaComoSeEscribio()
+        Dim t = Threading.Tasks.Task.Run(Function() StrTrazabilidad.StrT.Datos.ReemplazaFecha("L{NOW:yyyy}-{NOW"))
+        Assert.True(t.Wait(10000))
+        Assert.Equal("L" & Format(Now, "yyyy") & "-{NOW", t.Result)
+    End Sub
+
 End Class

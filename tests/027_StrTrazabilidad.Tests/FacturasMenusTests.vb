@@ -142,4 +142,22 @@ Public Class FacturasMenusTests
         End Using
     End Sub
 
+    ' A day's payment codes grow past 999: after ...999 and ...1000 the next payment takes ...1001.
+    <Fact>
+    Public Sub RegistrarCobro_TrasElCobro1000_TomaElSiguienteCodigo()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = ListaFacturas(b, "CMIL", albs, fra)
+            Dim dia = Format(b.ST.Core.DimeFecha(), "ddMMyyyy")
+            b.Sql("INSERT INTO TB_COBROS (COD_FACTURA, ID_COBRO, IMPORTE) VALUES ('CMIL0', '" & dia & "999', 1), ('CMIL0', '" & dia & "1000', 1)")
+            b.Dialogos.Acciones("FFraCobro") = Sub(f)
+                                                   If CBool(Base027.Llamar(f, "Aceptar")) Then f.DialogResult = DialogResult.OK
+                                               End Sub
+            Vista(l).FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "RegistrarCobroMenuItem"))
+            Base027.Pausa()
+            Assert.Equal(dia & "1001", b.Valor("SELECT ID_COBRO FROM TB_COBROS WHERE COD_FACTURA='" & fra & "'"))
+        End Using
+    End Sub
+
 End Class
