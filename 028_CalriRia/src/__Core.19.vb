@@ -194,7 +194,7 @@ Partial Public Class __Core
         Public Function EnviarPorEmail(idPartidas() As Integer) As Boolean
           Try
             Dim cod As String = "MatV"
-            Dim fe As New FrmDocEmail(_core, cod)
+            Using fe As New FrmDocEmail(_core, cod)
             ' Cancelling the email dialog returns False without sending anything.
             If fe.ShowDialog() <> DialogResult.OK Then Return False
             Dim fLog As New SW.FListaMensajes
@@ -330,6 +330,7 @@ Partial Public Class __Core
             ' Returns True even when some batches failed. The per-batch outcome is reported only
             ' through the log dialog.
             Return True
+            End Using
           Catch ex As Exception
             SW.Util.MostrarError(ex, "")
             Return False

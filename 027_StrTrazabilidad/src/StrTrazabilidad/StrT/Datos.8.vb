@@ -33,7 +33,7 @@ Partial Public Class Datos
                 ' tipo_Cli_Pro is used both to open the email form and as the prefix for every
                 ' configuration key read below.
                 Dim tercero As String = tipo_Cli_Pro
-                Dim frm As New CalriRia.FrmDocEmail(ModGlobal._ST.Core, tercero)
+                Using frm As New CalriRia.FrmDocEmail(ModGlobal._ST.Core, tercero)
                 If frm.ShowDialog() = DialogResult.OK Then
                     Dim lista As New SW.FListaMensajes
                     Dim totalenviados As Integer = 0
@@ -205,6 +205,7 @@ Partial Public Class Datos
                     lista.ShowDialog()
                     Return True
                 End If
+                End Using
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")
             End Try

@@ -126,7 +126,7 @@ Partial Public Class Doc
                     Perfil &= "V"
                 End If
 
-                Dim Frm As New CalriRia.FrmDocEmail(_ST.Core, Perfil)
+                Using Frm As New CalriRia.FrmDocEmail(_ST.Core, Perfil)
                 If Frm.ShowDialog() = DialogResult.OK Then 'Envia los documentos
                     Dim Msg As New FListaMensajes()
 
@@ -317,7 +317,9 @@ Partial Public Class Doc
                         Msg.NuevaLinea(NNoEnviados & " no puedieron ser enviados")
                     End If
                     Msg.ShowDialog()
+                    Return NEnviados > 0 AndAlso NNoEnviados = 0
                 End If
+                End Using
             Catch ex As Exception
                 MostrarError(ex, "")
             End Try
