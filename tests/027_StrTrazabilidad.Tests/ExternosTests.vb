@@ -322,6 +322,30 @@ Public Class ExternosTests
         End Using
     End Sub
 
+    ' The timer's IdContainer task: a container number given more than MinutosCaducidadIdC minutes
+    ' ago is freed (IdContainer -1, the number kept in Contador); a newer one stays.
+    <Fact>
+    Public Sub IdContainer_ElTemporizadorLiberaLosCaducados()
+        Using b As New Base027
+            Parametros(b, {"MinutosCaducidadIdC", "60"})
+            b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID IN ('8400000000711','8400000000712')")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, IdContainer, FECHACREA) VALUES ('8400000000711', 'ED1', 71, " & b.ST.Core.dbE.SQL.A_Fecha(Now.AddHours(-3), True) & ")")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, IdContainer, FECHACREA) VALUES ('8400000000712', 'ED1', 72, " & b.ST.Core.dbE.SQL.A_Fecha(Now, True) & ")")
+            b.Sql("DELETE FROM TbTemporizadorTareas")
+            b.Sql("INSERT INTO TbTemporizadorTareas (tarea,DESCRIPCION,Ciclos) VALUES ('IdContainer','Caducar contenedores',1)")
+            Dim f = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(f, "TemporizadorToolStripMenuItem"))
+            Dim tm = Base027.Abierto("FTemporizador")
+            DirectCast(Base027.Ctl(tm, "RaIniciar"), RadioButton).Checked = True
+            Base027.Llamar(tm, "Timer1_Tick", Nothing, EventArgs.Empty)
+            DirectCast(Base027.Ctl(tm, "RaDetener"), RadioButton).Checked = True
+            tm.Close()
+            b.Sql("DELETE FROM TbTemporizadorTareas")
+            Assert.Equal("-1|71", b.Valor("SELECT CAST(IdContainer AS varchar(5)) + '|' + CAST(Contador AS varchar(5)) FROM ELEM_RECEPCION WHERE ID='8400000000711'"))
+            Assert.Equal("72", b.Valor("SELECT IdContainer FROM ELEM_RECEPCION WHERE ID='8400000000712'"))
+        End Using
+    End Sub
+
     ' The salesmen's database behind WS_STR (stubs/WsStr/str.sql): salesman V1 of EMP1 and his order
     ' PK1 for customer CE1 with two lines; the service's stand-in answers on the program's address.
     Private Shared Function DatosPocket(b As Base027, password As String) As Process

@@ -94,6 +94,25 @@ Public Class TpvTests
         End Using
     End Sub
 
+    ' A self-service label with its amount (TB_TPV_CONFIG prefix 28: self-service, with amount, VAT G):
+    ' 2812345001250 sells the article whose PLU is 12345 (at its price, 1.25).
+    <Fact>
+    Public Sub Tpv_EtiquetaLibreServicio_VendeElArticuloDeSuPlu()
+        Using b As New Base027
+            Dim f = Tpv(b)
+            b.Sql("DELETE FROM TB_TPV_CONFIG WHERE PREFIJO_EAN='28'")
+            b.Sql("INSERT INTO TB_TPV_CONFIG (PREFIJO_EAN, CH_TICKET_MOSTRADOR, CH_LLEVA_IMPORTE, CodIva, CH_LIBRE_SERVICIO, CH_ARTICULO, ART_REFERENCIA, CH_CALCULAR_PESO) VALUES ('28', 0, 1, 'G', 1, 0, '', 0)")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='TPLU001'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TipoIvaVenta, TIPO_PRECIO, PRECIO_PVP, ETI_PLU) VALUES ('TPLU001', 'Filetes', 'G', 1, 1.25, '12345')")
+            Teclear(f, "2812345001250")
+            b.Sql("DELETE FROM TB_TPV_CONFIG WHERE PREFIJO_EAN='28'")
+            Dim lineas = DirectCast(Base027.Ctl(f, "_DtLineas"), DataTable)
+            Assert.True(lineas IsNot Nothing AndAlso lineas.Rows.Count = 1, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("TPLU001", lineas.Rows(0)("Código").ToString)
+            Assert.Equal(1.25, CDbl(Texto(f, "LImporteTotal")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Devolucion_IdDesconocidoYElementoVendido_SinErrores()
         Using b As New Base027
