@@ -535,7 +535,7 @@ Public Class FOpFoss
         Try
             ' A manual value is used by a following CerrarLote, but the next imported row
             ' overwrites it with the file's average.
-            Dim NewGrasa = InputBox("Grasa:", LGrasaLote.Text)
+            Dim NewGrasa = InputBox("Grasa:", , LGrasaLote.Text)
             If NewGrasa <> "" Then
                 If IsNumeric(NewGrasa) Then
                     LGrasaLote.Text = Format(CDbl(NewGrasa), "0.00")
