@@ -385,4 +385,34 @@ Public Class PantallasMenuTests
             Assert.True(Not b.Dialogos.Vistos.Any(Function(v) v.Contains("Exception")), String.Join(vbLf, b.Dialogos.Vistos))
         End Using
     End Sub
+    ' Transformación › Partes de trabajo › Partes de despiece, the part edited: two raw-material
+    ' lines selected and deleted together (answered Yes) take exactly those lines; the others stay,
+    ' numbered 1 and 2.
+    <Fact>
+    Public Sub PartesDeDespiece_BorrarDosLineasBorraLasElegidas()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_PARTES WHERE PARTE='D3100002'")
+            b.Sql("DELETE FROM TB_PARTES_MP WHERE PARTE='D3100002'")
+            b.Sql("INSERT INTO TB_PARTES (PARTE,TIPO,NOMBRE,FECHA) VALUES ('D3100002','D','Despiece vacuno',CONVERT(DATETIME,'" & Format(Today, "yyyy-MM-dd") & "',120))")
+            For i = 1 To 4
+                b.Sql("INSERT INTO TB_PARTES_MP (PARTE,LINEA,CODIGO,ARTICULO) VALUES ('D3100002'," & i & ",'MP" & i & "','Pieza " & i & "')")
+            Next
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            EnVentana(b, "FPartes", Sub(l)
+                                        Dim g = DirectCast(Base027.Ctl(l, "_strGridPartes"), DorraLor.XtraGridManager).GridV
+                                        g.FocusedRowHandle = Enumerable.Range(0, g.RowCount).First(Function(i) g.GetDataRow(i)(0).ToString = "D3100002")
+                                        b.Dialogos.Acciones("FParte") = Sub(p)
+                                                                            Dim lv = DirectCast(Base027.Ctl(p, "LV_0"), ListView)
+                                                                            lv.Items(1).Selected = True
+                                                                            lv.Items(2).Selected = True
+                                                                            b.Dialogos.Respuesta = DialogResult.Yes
+                                                                            Base027.Clic(Base027.Ctl(p, "BBorrar_0"))
+                                                                            p.Close()
+                                                                        End Sub
+                                        Base027.Clic(Base027.Ctl(l, "BEditar"))
+                                        l.Close()
+                                    End Sub, Sub() Base027.Clic(Base027.Ctl(m, "PartesDeDespieceToolStripMenuItem")))
+            Assert.True("1:MP1,2:MP4" = b.Valor("SELECT GROUP_CONCAT(LINEA || ':' || CODIGO) FROM (SELECT LINEA, CODIGO FROM TB_PARTES_MP WHERE PARTE='D3100002' ORDER BY LINEA)"), String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
 End Class

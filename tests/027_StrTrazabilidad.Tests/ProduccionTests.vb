@@ -300,6 +300,36 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' With PT_PregTaraCero set, a weighing with no tare asks for it; the operator cancelling that
+    ' question saves no element and prints no label.
+    <Fact>
+    Public Sub TaraCeroCancelada_NoGrabaNiEtiqueta()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "pt-taracero-" & Guid.NewGuid.ToString("N"))
+            Dim bascula = Base027.StandIn("BasculaTcp", "5031 8.2")
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='PECH4'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('PECH4', 'Pechuga entera')")
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='PT_PregTaraCero'")
+                b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('PT_PregTaraCero', '1', '*', '*', '*')")
+                b.ST.Core.IniciarParametros = True
+                Dim f = PesajeProducto(b, "PECH4")
+                Tecla(f, Keys.F8)
+                Tecla(f, Keys.F9)
+                Assert.Contains(b.Dialogos.Vistos, Function(v) v.Contains("Cancelado"))
+                Assert.True("0" = b.Valor("SELECT COUNT(*) FROM ELEM_RECEPCION WHERE COD_ARTICULO='PECH4'"), String.Join(" / ", b.Dialogos.Vistos))
+                Assert.Empty(Etiquetas(carpeta))
+                f.Close()
+            Finally
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='PT_PregTaraCero'")
+                b.ST.Core.IniciarParametros = True
+                Base027.Parar(bascula)
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
     ' Operaciones › CYE › Plan. Producción: the plan's production orders, each with its rows'
     ' boxes and kilos planned and produced.
     <Fact>
