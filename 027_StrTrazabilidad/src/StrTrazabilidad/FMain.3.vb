@@ -1,4 +1,3 @@
-Imports System.Linq
 Imports SW.Util
 Imports StrExtensiones.Extensiones
 Imports StrTrazabilidad.StrT

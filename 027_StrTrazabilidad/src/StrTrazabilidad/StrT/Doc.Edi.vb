@@ -2,7 +2,6 @@ Imports SW
 Imports StrExtensiones.Extensiones
 Imports StrTrazabilidad.ModGlobal
 Imports System.IO
-Imports System.Collections.Generic
 Imports StrTrazabilidad.StrT.Doc.Buzon
 Imports StrTrazabilidad.StrT.Datos
 
