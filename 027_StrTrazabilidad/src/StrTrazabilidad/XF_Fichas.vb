@@ -40,10 +40,11 @@ Public Class XF_Fichas
                 Me.TPosicionY.Text = .sPosicion_Y
 
                 'ANCLAJE
-                Me.ChAnclajeBottom.Checked = .Anchor.HasFlag(AnchorStyles.Bottom)
-                Me.ChAnclajeTop.Checked = .Anchor.HasFlag(AnchorStyles.Top)
-                Me.ChAnclajeLeft.Checked = .Anchor.HasFlag(AnchorStyles.Left)
-                Me.ChAnclajeRight.Checked = .Anchor.HasFlag(AnchorStyles.Right)
+                Dim oAnchor As AnchorStyles = .Anchor
+                Me.ChAnclajeBottom.Checked = oAnchor.HasFlag(AnchorStyles.Bottom)
+                Me.ChAnclajeTop.Checked = oAnchor.HasFlag(AnchorStyles.Top)
+                Me.ChAnclajeLeft.Checked = oAnchor.HasFlag(AnchorStyles.Left)
+                Me.ChAnclajeRight.Checked = oAnchor.HasFlag(AnchorStyles.Right)
 
                 ' The code can be edited only while the card is new. Controles stays disabled
                 ' until the card has been saved.
@@ -101,6 +102,7 @@ Public Class XF_Fichas
             End If
 
         Catch ex As Exception
+            MostrarError(ex, "")
 
 
         End Try
@@ -115,6 +117,7 @@ Public Class XF_Fichas
             End If
 
         Catch ex As Exception
+            MostrarError(ex, "")
 
 
         End Try
