@@ -447,7 +447,7 @@ Public Class XF_ImportarDeSgi
                                 _Sesion.Db.EjecutarSql(sql)
                                 ' The result of this call does not stop the close below.
                                 AlbCGrabarLineas(codPedidoSGI, codStep, codPedidoStr, codPedidoGrabado)
-                                sql = "UPDATE TB_ALBC_CAB SET OBSERVACIONES=" & _Sesion.Db.SQL.PonComillas(obs) & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(codPedidoStr)
+                                sql = "UPDATE TB_ALBC_CAB SET OBSERVACIONES=" & _Sesion.Db.SQL.PonComillas(obs) & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(codPedidoGrabado)
                                 _Sesion.Db.EjecutarSql(sql)
                                 If numAlbProve = "" Then MsgBox("Nº de albarán de proveedor no definido")
                                 Return AlbCCerrar(codPedidoSGI, codStep, codPedidoGrabado, fechaCierre, sede, numAlbSGI, numAlbProve)
@@ -910,7 +910,7 @@ Public Class XF_ImportarDeSgi
             Dim l_correctas As Integer = 0
             Dim l_incorrectas As Integer = 0
             Dim numlinea As Integer
-            If coType = "C" Then
+            If coType = "P" Then
                 numlinea = StrT.Doc.AlbC.DimeNumeroSiguienteLinea(codPedidoStr)
             End If
             For Each DR As DataRow In TL.Rows
