@@ -277,6 +277,7 @@ Public Class XF_Inventario
                 If F.ShowDialog = DialogResult.OK Then
                     Call rellenar()
                 End If
+                F.Dispose()
             End If
         Catch ex As System.Exception
             Util.MostrarError(ex, "")
@@ -292,11 +293,6 @@ Public Class XF_Inventario
                 If _Sesion.Almacen.Inventarios.BorrarLinea(inventario, Codigo) Then
                     Util.DarMensaje("Registro borrado")
                     rellenar()
-                End If
-
-                Dim F As New FEdicion(_Sesion.Db, "Registro de inventario", "Reg. de inventario", "Inventario,CodArticulo,Unidades,kg,Importe", "AL_InventariosLin", "Inventario=" & inventario.ToString & " AND CodArticulo=" & _Sesion.Db.SQL.PonComillas(Codigo), True, True, True, Nothing, "", "")
-                If F.ShowDialog = DialogResult.OK Then
-                    Call rellenar()
                 End If
             End If
         Catch ex As System.Exception
