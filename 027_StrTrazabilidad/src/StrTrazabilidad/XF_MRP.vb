@@ -45,7 +45,7 @@ Public Class XF_MRP
             Dim o As New CalriRia.__Core.__Herramientas.__Listados.Listado(_ST.Core.Herramientas.Listados, CoLista, CalriRia.__Core.__Herramientas.__Listados.Tipos.MrpLinea, BSI_Listados, AddressOf CorrigeSqlListadoLineaActual)
 
         Catch ex As Exception
-            Exit Sub
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -419,6 +419,7 @@ Public Class XF_MRP
                 SW.Util.MostrarError(ex, "")
             End Try
         Finally
+            BarraProgreso.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
             Cursor.Current = Cursors.Default
         End Try
     End Sub
