@@ -212,7 +212,7 @@ Friend Class XF_PesajePorTipos
             ' The weighing form stays hidden while this one is open.
             _FPesaje.Visible = False
         Catch ex As Exception
-
+            Util.MostrarError(ex, "")
         End Try
 
     End Sub
@@ -377,7 +377,7 @@ Friend Class XF_PesajePorTipos
                 End If
             End If
         Catch ex As Exception
-
+            Util.MostrarError(ex, "")
         End Try
     End Sub
 End Class
