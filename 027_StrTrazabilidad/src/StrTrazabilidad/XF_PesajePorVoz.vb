@@ -217,6 +217,8 @@ Friend Class XF_PesajePorVoz
                 _StrVoz.Detener()
             Else
                 _StrVoz.Iniciar(Nothing, False)
+                CargarGramatica()
+                RellenaArticulos()
             End If
         Catch ex As Exception
             MostrarError(ex, "")
@@ -275,7 +277,7 @@ Friend Class XF_PesajePorVoz
             ' Buttons are limited to articles with a voice name, or to the one matching the
             ' current text, only while voice control is running.
             If _StrVoz.Iniciado Then
-                If TComando.Text <> "" Then
+                If TComando.Text <> "" AndAlso Not TComando.Text.StartsWith("OK-") Then
                     sql = sql + " AND A.VOZ=" + _Sesion.Db.SQL.PonComillas(TComando.Text)
                 Else
                     sql += " AND A.VOZ IS NOT NULL"
@@ -302,7 +304,7 @@ Friend Class XF_PesajePorVoz
     Public Function RellenaTipos() As Boolean
         Try
             Dim sql As String = "SELECT DISTINCT A.TIPO_ARTICULO,T.Descripcion FROM ARTICULOS A"
-            If _Parte <> "" Then sql += " JOIN TB_PARTES_PT P ON P.COD_PIEZAS=A.COD_ARTICULO"
+            If _Parte <> "" Then sql += " JOIN TB_PARTES_PT P ON " + If(_FPesaje.Operacion = FOpPesaje.TiposOperacion.Piezas, "P.COD_PIEZAS", "P.COD_CAJAS") + "=A.COD_ARTICULO"
             sql += " JOIN TB_ART_TIPOS T ON T.TIPO=A.TIPO_ARTICULO"
             If _Parte <> "" Then sql += " WHERE P.PARTE=" + _Sesion.Db.SQL.PonComillas(_Parte)
             sql += " ORDER BY A.TIPO_ARTICULO"
@@ -409,6 +411,7 @@ Friend Class XF_PesajePorVoz
                     ' Cancelling the count dialog records nothing.
                     NEtiquetas = 0
                 End If
+                FSen.Dispose()
             End If
             ' One PulsarGrabar call per label.
             For n As Integer = 1 To NEtiquetas
