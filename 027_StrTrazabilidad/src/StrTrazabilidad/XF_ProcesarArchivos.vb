@@ -32,6 +32,10 @@ Public Class XF_ProcesarArchivos
 
 #Region "Log"
     Private Sub Log_(proceso As String, archivo As String, texto As String)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Action(Of String, String, String)(AddressOf Log_), proceso, archivo, texto)
+            Return
+        End If
         Try
             ListLog.Items.Insert(0, texto)
 
