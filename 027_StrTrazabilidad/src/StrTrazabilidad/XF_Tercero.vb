@@ -239,6 +239,7 @@ Public Class XF_Tercero
                     If Poblacion = Provincia Then Provincia = ""
                     Poblacion = (CPostal & " " & Poblacion).Trim
                     If Poblacion <> "" Then Direccion &= vbCrLf & Poblacion
+                    If Provincia <> "" Then Direccion &= vbCrLf & Provincia
                     Dim Pais As String = DrTercero("Pais").ToString
                     ' The country line is left out when it is Spain, in any letter case.
                     If Pais.ToUpper = "ESPAÑA" Then Pais = ""
@@ -350,7 +351,7 @@ Public Class XF_Tercero
     ''' An empty field opens nothing.
     ''' </summary>
     Private Sub TEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TEmail.Click, TContactoEmail.Click,
-        TContactoAdmin.Click
+        TContactoAdminEmail.Click
         Try
             Dim Comprobante As String = CType(sender, Control).Text
 
