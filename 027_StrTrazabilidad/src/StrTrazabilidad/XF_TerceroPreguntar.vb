@@ -29,6 +29,11 @@ Public Class XF_TerceroPreguntar
 			_BusquedaTipoTercero = New __BusquedaMaestro(_ST.Core.Empresa.TiposTercero, Me.CoTipo, Me.LTipo, Me.LTipoNombre, Me.LNTipos, 300)
 			_BusquedaTercero = New __BusquedaMaestro(_ST.Core.Empresa.Terceros, Me.CoTercero, Me.LTercero, Me.LTerceroNombre, Me.LNTerceros, 300)
 
+		Catch ex As Exception
+			SW.Util.MostrarError(ex, "")
+
+		Finally
+
 			' Clear the designer's placeholder texts first. The accept check treats any non-empty
 			' LTercero text as a chosen party, so a leftover "CodTercero" would pass it.
 			Me.LTipo.Text = ""
@@ -38,8 +43,6 @@ Public Class XF_TerceroPreguntar
 			Me.LNTerceros.Text = ""
 			Me.LCentro.Text = ""
 			Me.LCentroNombre.Text = ""
-
-		Catch ex As Exception
 
 		End Try
 
