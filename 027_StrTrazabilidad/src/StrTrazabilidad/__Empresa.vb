@@ -15,13 +15,14 @@ Public Class __Empresa
     ''' keeps the form's own caption.
     ''' </summary>
     Public Function DimeEmpresa(accion As FEmpresaSeleccionar.AccionesSeleccionEmpresa, Optional Titulo As String = "Seleccione empresa") As String
-        Dim f As New FEmpresaSeleccionar(accion)
-        If Titulo <> "" Then f.Text = Titulo
-        If f.ShowDialog() = DialogResult.OK Then
-            Return f.z_Empresa
-        Else
-            Return ""
-        End If
+        Using f As New FEmpresaSeleccionar(accion)
+            If Titulo <> "" Then f.Text = Titulo
+            If f.ShowDialog() = DialogResult.OK Then
+                Return f.z_Empresa
+            Else
+                Return ""
+            End If
+        End Using
 
     End Function
 
@@ -49,9 +50,10 @@ Public Class __Empresa
     ''' </summary>
     Public Function PantallaPropiedades(Empresa As String) As Boolean
         Try
-            Dim f As New FEmpresa
-            f.z_Empresa = Empresa
-            f.ShowDialog()
+            Using f As New FEmpresa
+                f.z_Empresa = Empresa
+                f.ShowDialog()
+            End Using
         Catch ex As Exception
             MostrarError(ex)
         End Try
