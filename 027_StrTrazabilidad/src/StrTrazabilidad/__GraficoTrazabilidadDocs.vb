@@ -198,18 +198,21 @@ Public Class __GraficoTrazabilidadDocs
         Try
             ' The picture is drawn again onto a white bitmap the size of the box, instead of being
             ' copied from the screen.
+            ' The clipboard keeps the bitmap itself and serves it when it is pasted, so only the
+            ' Graphics is released here.
             Dim bmp = New Bitmap(PictBox.Width, PictBox.Height)
-            Dim g As Graphics = Graphics.FromImage(bmp)
-            g.FillRectangle(Brushes.White, 0, 0, PictBox.Width, PictBox.Height)
-            ' If a relayout is pending, it happens here on the bitmap. The globes keep the new
-            ' coordinates, and the next screen paint uses them without recalculating.
-            DibujarGlobos(g)
-            If bmp Is Nothing Then
-                Util.DarMensaje("No hay imagen")
-            Else
-                Clipboard.SetImage(bmp)
-                Util.DarMensaje("Ok")
-            End If
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.FillRectangle(Brushes.White, 0, 0, PictBox.Width, PictBox.Height)
+                ' If a relayout is pending, it happens here on the bitmap. The globes keep the new
+                ' coordinates, and the next screen paint uses them without recalculating.
+                DibujarGlobos(g)
+                If bmp Is Nothing Then
+                    Util.DarMensaje("No hay imagen")
+                Else
+                    Clipboard.SetImage(bmp)
+                    Util.DarMensaje("Ok")
+                End If
+            End Using
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
@@ -344,6 +347,7 @@ Public Class __GraficoTrazabilidadDocs
     Private _botonAmpliar As DevExpress.XtraEditors.SimpleButton
     Private _botonCopiar As DevExpress.XtraEditors.SimpleButton
     Private _grupoConCursor As List(Of __Globo)
+    Private _menu As ContextMenuStrip
 
 
 
@@ -730,6 +734,9 @@ Public Class __GraficoTrazabilidadDocs
             End If
 
             SL.Dibujo.DibujaCirculo(lienzo, borde, _x, _y, radioForzado, fondo)
+            If TypeOf fondo Is Drawing2D.LinearGradientBrush Then
+                fondo.Dispose()
+            End If
             If verHijos Then
                 If GlobosIzquierda IsNot Nothing AndAlso GlobosIzquierda.Count > 0 Then
                     Dim l As Single = R.Width / 6
@@ -1167,7 +1174,11 @@ Public Class __GraficoTrazabilidadDocs
         End Function
         Public Function MostrarMenu() As Boolean
             Try
+                If _grafico._menu IsNot Nothing Then
+                    _grafico._menu.Dispose()
+                End If
                 Dim menu = New ContextMenuStrip
+                _grafico._menu = menu
                 Select Case TipoDoc
                     Case TiposDoc.PedV, TiposDoc.AlbV, TiposDoc.FraV, TiposDoc.FraC, TiposDoc.AlbC, TiposDoc.PedC
                         Dim it = New ToolStripMenuItem("Vista previa")
