@@ -117,7 +117,7 @@ Friend Class __MrpMov
                     Dim campoUd = _ST.Core.ParametroConfiguracion("MRP_StockCampoUd")
                     If campoArtCP <> "" And campoQty <> "" Then
                         sql = "SELECT " & campoQty & "," & campoUd & " FROM " & tablaStock
-                        sql &= " WHERE CODARTICULO=" & _DB.SQL.PonComillas(codArticulo)
+                        sql &= " WHERE " & campoArtCP & "=" & _DB.SQL.PonComillas(codArticulo)
                         sql &= " AND " & campoQty & " Is Not NULL"
                         Dim dr As DataRow = _DB.DimeDataRow(sql)
                         If dr IsNot Nothing Then
@@ -200,7 +200,7 @@ Friend Class __MrpMov
                         cantidad *= factorConversion
                         ud = udF
                     End If
-                    If NuevoMovimiento(id, codArticulo, tiposMov.Venta, cantidad, ud, fechaEntrega, codDoc, codTercero) Then nLineas += 1
+                    If NuevoMovimiento(id, codArticulo, tiposMov.Venta, -cantidad, ud, fechaEntrega, codDoc, codTercero) Then nLineas += 1
                 Next
             End If
 
@@ -269,6 +269,10 @@ Friend Class __MrpMov
                     ' share a unit, so mismatches are skipped.
                     If uF <> uP Then
                         If fLog IsNot Nothing Then fLog.NuevaLinea("**** La UNIDAD NO ES VALIDA: " & "Ud_formula:" & uF & " <> Ud_prod:" & uP & "    " & codFormulaPlanificada)
+                        continuar = False
+                    End If
+                    If Extensiones.A_Decimal_O(dr("CantidadF")) = 0 Then
+                        If fLog IsNot Nothing Then fLog.NuevaLinea("**** Cantidad de fórmula cero: " & codFormulaPlanificada)
                         continuar = False
                     End If
                     If Not continuar Then Continue For
@@ -739,7 +743,7 @@ Friend Class __MrpMov
                         End If
                         If _ST.Conexion.Fechas.Festivos.EsFestivo(fechac, "*") Then
                             fechac = DateAdd(DateInterval.Day, -1, fechac)
-                            fechac = DateAdd(DateInterval.Day, -dimeDias(fecha, recL, recM, recX, recJ, recV, recS, recD), fechac) 'Buscamos el primer día válido para recepcinar
+                            fechac = DateAdd(DateInterval.Day, -dimeDias(fechac, recL, recM, recX, recJ, recV, recS, recD), fechac) 'Buscamos el primer día válido para recepcinar
                         Else
                             Exit While
                         End If
