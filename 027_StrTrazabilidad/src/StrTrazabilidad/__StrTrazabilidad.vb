@@ -62,7 +62,7 @@ Public Class __StrTrazabilidad
 
             If _GrabarLog Then
                 For Each sF As String In ParametrosInicioPrograma
-                    SL.Sistema.Archivo.GrabarTexto(ArchivoLog, Format(Now, "G") & "Parametro: " & sF, False)
+                    SL.Sistema.Archivo.GrabarTexto(ArchivoLog, Format(Now, "G") & "Parametro: " & sF, True)
                 Next
             End If
 
@@ -529,7 +529,7 @@ Public Class __StrTrazabilidad
             End If
 
             Dim cadena As String = CadenaConexionSql(numeroConexion)
-            If cadena = "" Then Throw New Exception("Cadena de conexión vacía. Cnx:" & ConexionActual)
+            If cadena = "" Then Throw New Exception("Cadena de conexión vacía. Cnx:" & numeroConexion)
 
             ' The current slot is recorded before the connection is attempted, so a failed attempt
             ' still changes ConexionActual.
