@@ -13,6 +13,7 @@ Friend Class __UtilidadProcesoArchivosExe
     Dim _ruta As String
     Dim _filtro As String
     Dim _Timer As Timer
+    Private ReadOnly _bloqueoUltimo As New Object
 
     Public ReadOnly Property proceso As String
         Get
@@ -43,12 +44,16 @@ Friend Class __UtilidadProcesoArchivosExe
 
         Dim prefijo = Format(Now, "G") & " - " & _proceso
         Try
-            If ds = _proceso And du = rutaArchivo Then
-
-            Else
+            Dim esNuevo As Boolean
+            SyncLock _bloqueoUltimo
+                esNuevo = Not (ds = _proceso And du = rutaArchivo)
+                If esNuevo Then
+                    ds = _proceso
+                    du = rutaArchivo
+                End If
+            End SyncLock
+            If esNuevo Then
                 RaiseEvent Log(_proceso, rutaArchivo, prefijo & " - Archivo: " & rutaArchivo & " " & tipoCambio)
-                ds = _proceso
-                du = rutaArchivo
             End If
         Catch ex As Exception
             Try
