@@ -218,7 +218,7 @@ Partial Public Class __Core
                             ' The weight range is half-open: 80 to 100 takes 80.0 but not 100.0,
                             ' so ranges placed end to end never count a carcass twice.
                             SQL = SQL & " AND PesoNetoConOreo>=" & _core.dbE.SQL.A_Numero(PesoDesde)
-                            SQL = SQL & " AND PesoNetoConOreo<" & _core.dbE.SQL.A_Numero(PesoHasta)
+                            If PesoHasta <> 0 Then SQL = SQL & " AND PesoNetoConOreo<" & _core.dbE.SQL.A_Numero(PesoHasta)
                         End If
                         Dim v() As Object = _core.dbE.DimeValorCampos(SQL)
                         If v Is Nothing Then Return 0
