@@ -126,6 +126,7 @@ Partial Public Class __Core
         ''' a company that does not match returns True.
         ''' </summary>
         Public Function ImportarMovimientosAlmacen(Optional ByVal silencio As Boolean = False, Optional ByRef contOk As Integer = 0, Optional ByRef contKo As Integer = 0, Optional ByRef respInfo As String = "", Optional ByVal numeroRegistrosAProcesar As Integer = 20) As Boolean
+            Dim frmP As DorraLor.XF_BarraProgreso = Nothing
             Try
                 Dim tbl As String
                 respInfo = ""
@@ -169,7 +170,7 @@ Partial Public Class __Core
                         If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return True
 
                         Dim numReg As Integer = dt.Rows.Count
-                        Dim frmP As New DorraLor.XF_BarraProgreso("SGI", "Movimientos almacén", numReg, 75)
+                        frmP = New DorraLor.XF_BarraProgreso("SGI", "Movimientos almacén", numReg, 75)
                         If Not silencio Then frmP.Show()
 
                         For Each dr As DataRow In dt.Rows
@@ -247,6 +248,10 @@ Partial Public Class __Core
                 End Select
                 Return True
             Catch ex As Exception
+                If frmP IsNot Nothing Then
+                    frmP.Close()
+                    frmP.Dispose()
+                End If
                 If Not silencio Then SW.Util.MostrarError(ex, "")
                 Return False
             End Try
