@@ -32,7 +32,7 @@ Partial Public Class __Produccion
                     Dim idLoteActual As Integer
                     Dim loteEnUso As String = ""
                     If StrInputBox("IdLote que se supone en uso", loteEnUso, True) Then
-                        idLoteActual = loteEnUso
+                        idLoteActual = loteEnUso.A_Integer
                     Else
                         Dim sL As String = _core.Empresa.Produccion.Lotes.WinPantallaSeleccionar("{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False)
                         If sL <> "" Then
@@ -64,6 +64,7 @@ Partial Public Class __Produccion
                                 fListaMsg.NuevaLinea(ex.ToString)
                             End Try
                             fListaMsg.ShowDialog()
+                            fListaMsg.Dispose()
                         Else
                             MsgBox("No existe el ID " & idElemento)
                         End If
@@ -171,7 +172,7 @@ Partial Public Class __Produccion
                 fLog.NuevaLinea("* Comprobación campos iguales: " & cIg)
             End If
             'COMPROBACION CAMPOS IGUALES
-            Dim ci As String() = cIg.Split(",")
+            Dim ci As String() = Array.ConvertAll(cIg.Split(","), Function(x) x.Trim)
             For Each c As String In ci
                 If c <> "" Then
                     Dim valT As String, valD As String, valDest As String
