@@ -484,124 +484,126 @@ Partial Public Class __Core
                         ' Si llega hasta aqui es que hay alguna linea pendiente
 
                         Dim Sql = Lineas.SqlLineasPedidoOriginal(codPedido)
-                        Dim F As XF_DocCerrar = New XF_DocCerrar(_core, Sql)
-                        F.BCancelar.Visible = False
-                        ' OK returns True for both partial and full close. Cancel is hidden, so
-                        ' any other dialog result returns False.
-                        If F.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            If F.EsCierreParcial Then
-                                ' COD_PEDIDO_ORI always points at the first order in a chain, so
-                                ' repeated partial closes of follow-up orders share one origin.
-                                Dim Origen As String = Me.ValorCampo_s(codPedido, "COD_PEDIDO_ORI")
-                                If Origen = "" Then Origen = codPedido
+                        Using F As XF_DocCerrar = New XF_DocCerrar(_core, Sql)
+                            F.BCancelar.Visible = False
+                            ' OK returns True for both partial and full close. Cancel is hidden, so
+                            ' any other dialog result returns False.
+                            If F.ShowDialog = Windows.Forms.DialogResult.OK Then
+                                If F.EsCierreParcial Then
+                                    ' COD_PEDIDO_ORI always points at the first order in a chain, so
+                                    ' repeated partial closes of follow-up orders share one origin.
+                                    Dim Origen As String = Me.ValorCampo_s(codPedido, "COD_PEDIDO_ORI")
+                                    If Origen = "" Then Origen = codPedido
 
-                                Dim FM As SW.FListaMensajes = New SW.FListaMensajes
-                                Dim codPedidoNew As String = ""
-                                ' Only 15-character codes starting with "00" get a chosen code.
-                                ' The last 10 characters (from index 5) are kept and the first 5
-                                ' act as a counter. If the highest code with that tail starts with
-                                ' 00003, the new code is 00004 plus the same tail. If nothing
-                                ' matches or the prefix is 0, codPedidoNew stays empty and
-                                ' ClonarAlbV gets an empty code.
-                                If Left(codPedido, 2) = "00" AndAlso codPedido.Length = 15 Then
-                                    ' Ver si hay alguno en la cad28 generado
-                                    Dim SqlP As String = "SELECT TOP 1 COD_PEDIDO FROM " & _core.Empresa.Docs.TablaAlbVCab & " WHERE RIGHT(COD_PEDIDO,10)=" & _DB.SQL.PonComillas(codPedido.Substring(5)) &
-                                        " ORDER BY COD_PEDIDO DESC"
-                                    Dim S As String = _DB.DimeValorCampo(SqlP)
-                                    If S <> "" Then
-                                        Dim K As Integer = S.Substring(0, 5).A_Integer
-                                        If K > 0 Then
-                                            K += 1
-                                            codPedidoNew = Format(K, "00000") & codPedido.Substring(5)
+                                    Dim FM As SW.FListaMensajes = New SW.FListaMensajes
+                                    Dim codPedidoNew As String = ""
+                                    ' Only 15-character codes starting with "00" get a chosen code.
+                                    ' The last 10 characters (from index 5) are kept and the first 5
+                                    ' act as a counter. If the highest code with that tail starts with
+                                    ' 00003, the new code is 00004 plus the same tail. If nothing
+                                    ' matches or the prefix is 0, codPedidoNew stays empty and
+                                    ' ClonarAlbV gets an empty code.
+                                    If Left(codPedido, 2) = "00" AndAlso codPedido.Length = 15 Then
+                                        ' Ver si hay alguno en la cad28 generado
+                                        Dim SqlP As String = "SELECT TOP 1 COD_PEDIDO FROM " & _core.Empresa.Docs.TablaAlbVCab & " WHERE RIGHT(COD_PEDIDO,10)=" & _DB.SQL.PonComillas(codPedido.Substring(5)) &
+                                            " ORDER BY COD_PEDIDO DESC"
+                                        Dim S As String = _DB.DimeValorCampo(SqlP)
+                                        If S <> "" Then
+                                            Dim K As Integer = S.Substring(0, 5).A_Integer
+                                            If K > 0 Then
+                                                K += 1
+                                                codPedidoNew = Format(K, "00000") & codPedido.Substring(5)
+                                            End If
                                         End If
                                     End If
-                                End If
 
-                                Dim C = Me.ClonarAlbV(codPedido,, False, FM, ,,, False,,
-                                    codPedidoNew)
-                                Me.Actualizar(C, { "COD_PEDIDO_ORI"}, { Origen})
+                                    Dim C = Me.ClonarAlbV(codPedido,, False, FM, ,,, False,,
+                                        codPedidoNew)
+                                    Me.Actualizar(C, { "COD_PEDIDO_ORI"}, { Origen})
 
-                                ' Pone las cantidades/peso chafadas:
-                                If F.dtLineas IsNot Nothing Then
-                                    ' The dialog table is read by position: column 0 is the line
-                                    ' number, column 1 the article, and the last two columns are
-                                    ' pending units and kilos. Negative values are stored as 0.
-                                    Dim Cols As Integer = F.dtLineas.Columns.Count
+                                    ' Pone las cantidades/peso chafadas:
+                                    If F.dtLineas IsNot Nothing Then
+                                        ' The dialog table is read by position: column 0 is the line
+                                        ' number, column 1 the article, and the last two columns are
+                                        ' pending units and kilos. Negative values are stored as 0.
+                                        Dim Cols As Integer = F.dtLineas.Columns.Count
 
-                                    For Each R As DataRow In F.dtLineas.Rows
-                                        Dim SIGES_NMLINEA As Integer = A_Integer_O(R(0))
-                                        Dim CodArticulo As String = R(1).ToString
-                                        Dim Uds As Double = A_Double_O(R(Cols - 2))
-                                        Dim Kgs As Double = A_Double_O(R(Cols - 1))
-                                        If Uds < 0 Then Uds = 0
-                                        If Kgs < 0 Then Kgs = 0
-                                        ' The clone C gets the pending quantities typed in the
-                                        ' dialog, and UD_INI/KG_INI are cleared. Rows are matched
-                                        ' by line number and article, so a row with no match in C
-                                        ' changes nothing.
-                                        Sql = "UPDATE " & _core.Empresa.Docs.TablaAlbVLin & " SET"
-                                        Sql &= " UDS=" & _DB.SQL.A_Numero(Uds)
-                                        Sql &= ",PESO=" & _DB.SQL.A_Numero(Kgs)
+                                        For Each R As DataRow In F.dtLineas.Rows
+                                            Dim SIGES_NMLINEA As Integer = A_Integer_O(R(0))
+                                            Dim CodArticulo As String = R(1).ToString
+                                            Dim Uds As Double = A_Double_O(R(Cols - 2))
+                                            Dim Kgs As Double = A_Double_O(R(Cols - 1))
+                                            If Uds < 0 Then Uds = 0
+                                            If Kgs < 0 Then Kgs = 0
+                                            ' The clone C gets the pending quantities typed in the
+                                            ' dialog, and UD_INI/KG_INI are cleared. Rows are matched
+                                            ' by line number and article, so a row with no match in C
+                                            ' changes nothing.
+                                            Sql = "UPDATE " & _core.Empresa.Docs.TablaAlbVLin & " SET"
+                                            Sql &= " UDS=" & _DB.SQL.A_Numero(Uds)
+                                            Sql &= ",PESO=" & _DB.SQL.A_Numero(Kgs)
 
-                                        Sql &= ",UD_INI=0,KG_INI=0"
-                                        Sql &= " WHERE COD_PEDIDO=" & _core.dbE.SQL.PonComillas(C)
-                                        Sql &= " And SIGES_NMLINEA=" & SIGES_NMLINEA.ToString
-                                        Sql &= " And COD_ARTICULO=" & _DB.SQL.PonComillas(CodArticulo)
-                                        _DB.EjecutarSql(Sql)
-
-                                        ' This second update targets the original order
-                                        ' (codPedido), not the clone. It cuts its units and/or
-                                        ' weight down to what was really delivered. Only the
-                                        ' fields whose pending value is nonzero are touched.
-                                        Dim SetUd As String = ""
-                                        If Uds <> 0 Then
-                                            SetUd &= "UDS=UD_REAL"
-                                        End If
-                                        If Kgs <> 0 Then
-                                            If SetUd <> "" Then SetUd &= ","
-                                            ' In SQL Server every right-hand side in a SET reads
-                                            ' the row as it was before the update, so when both
-                                            ' parts are set, NULLIF(UDS,0) sees the ordered units,
-                                            ' not UD_REAL. With KgSonCalculados = 1 the weight is
-                                            ' scaled to the delivered units: PESO 50, UDS 10,
-                                            ' UD_REAL 6 gives ROUND(50*6/10,2) = 30.00. If UDS is
-                                            ' 0 the result is NULL. Otherwise PESO takes KG_REAL.
-                                            SetUd &= "PESO=ROUND((CASE KgSonCalculados WHEN 1 THEN PESO*UD_REAL/NULLIF(UDS,0) ELSE KG_REAL END),2)"
-                                        End If
-                                        If SetUd <> "" Then
-                                            Sql = "UPDATE " & _core.Empresa.Docs.TablaAlbVLin & " SET "
-                                            Sql &= SetUd
-                                            Sql &= " WHERE COD_PEDIDO=" & _core.dbE.SQL.PonComillas(codPedido)
+                                            Sql &= ",UD_INI=0,KG_INI=0"
+                                            Sql &= " WHERE COD_PEDIDO=" & _core.dbE.SQL.PonComillas(C)
                                             Sql &= " And SIGES_NMLINEA=" & SIGES_NMLINEA.ToString
                                             Sql &= " And COD_ARTICULO=" & _DB.SQL.PonComillas(CodArticulo)
                                             _DB.EjecutarSql(Sql)
-                                        End If
-                                    Next
-                                End If
 
-                                ' Cloning messages collected in FM are shown only after all line
-                                ' quantities have been rewritten.
-                                FM.ShowDialog()
-                                ' A "No" answer below does not stop printing the new order when
-                                ' AlbVImprimirAlCerrar is on. The question is asked either way,
-                                ' after the new order has been opened for editing.
-                                Dim ImprimirEnCierre As Boolean = CBool(_core.ParametroConfiguracion("AlbVImprimirAlCerrar").A_Boolean)
-                                Me.WinPantallaEditarAlbV(C)
-                                If MsgBox("¿Imprimo el documento de pedido?" & vbCrLf & C, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                    ImprimirEnCierre = True
-                                End If
-                                If ImprimirEnCierre Then
-                                    If Me.ImprimirPedido(C) Then
-                                        DarMensaje("Pedido impreso")
+                                            ' This second update targets the original order
+                                            ' (codPedido), not the clone. It cuts its units and/or
+                                            ' weight down to what was really delivered. Only the
+                                            ' fields whose pending value is nonzero are touched.
+                                            Dim SetUd As String = ""
+                                            If Uds <> 0 Then
+                                                SetUd &= "UDS=UD_REAL"
+                                            End If
+                                            If Kgs <> 0 Then
+                                                If SetUd <> "" Then SetUd &= ","
+                                                ' In SQL Server every right-hand side in a SET reads
+                                                ' the row as it was before the update, so when both
+                                                ' parts are set, NULLIF(UDS,0) sees the ordered units,
+                                                ' not UD_REAL. With KgSonCalculados = 1 the weight is
+                                                ' scaled to the delivered units: PESO 50, UDS 10,
+                                                ' UD_REAL 6 gives ROUND(50*6/10,2) = 30.00. If UDS is
+                                                ' 0 the result is NULL. Otherwise PESO takes KG_REAL.
+                                                SetUd &= "PESO=ROUND((CASE KgSonCalculados WHEN 1 THEN PESO*UD_REAL/NULLIF(UDS,0) ELSE KG_REAL END),2)"
+                                            End If
+                                            If SetUd <> "" Then
+                                                Sql = "UPDATE " & _core.Empresa.Docs.TablaAlbVLin & " SET "
+                                                Sql &= SetUd
+                                                Sql &= " WHERE COD_PEDIDO=" & _core.dbE.SQL.PonComillas(codPedido)
+                                                Sql &= " And SIGES_NMLINEA=" & SIGES_NMLINEA.ToString
+                                                Sql &= " And COD_ARTICULO=" & _DB.SQL.PonComillas(CodArticulo)
+                                                _DB.EjecutarSql(Sql)
+                                            End If
+                                        Next
                                     End If
-                                End If
-                            Else
-                                ' Completo
-                            End If
 
-                            Return True
-                        End If
-                        Return False
+                                    ' Cloning messages collected in FM are shown only after all line
+                                    ' quantities have been rewritten.
+                                    FM.ShowDialog()
+                                    FM.Dispose()
+                                    ' A "No" answer below does not stop printing the new order when
+                                    ' AlbVImprimirAlCerrar is on. The question is asked either way,
+                                    ' after the new order has been opened for editing.
+                                    Dim ImprimirEnCierre As Boolean = CBool(_core.ParametroConfiguracion("AlbVImprimirAlCerrar").A_Boolean)
+                                    Me.WinPantallaEditarAlbV(C)
+                                    If MsgBox("¿Imprimo el documento de pedido?" & vbCrLf & C, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                                        ImprimirEnCierre = True
+                                    End If
+                                    If ImprimirEnCierre Then
+                                        If Me.ImprimirPedido(C) Then
+                                            DarMensaje("Pedido impreso")
+                                        End If
+                                    End If
+                                Else
+                                    ' Completo
+                                End If
+
+                                Return True
+                            End If
+                            Return False
+                        End Using
 
                     Catch ex As Exception
                         MostrarError(ex)
