@@ -16,9 +16,9 @@ Partial Public Class FAlbVEditar
 
     Private Function Grabar(Optional ByVal NoCerrar As Boolean = False, Optional ByVal NoDarMensajes As Boolean = False, Optional ByVal NoPedirMotivoModificacion As Boolean = False) As Boolean
         Try
-            ' This returns True after the message, so callers carry on as if the save had
-            ' finished, although nothing was written.
-            If TienePermisosEditar() = False Then DarMensaje("NO TIENE PERMISOS PARA GRABAR") : Return True
+            ' This returns False after the message, so callers do not carry on as if the save
+            ' had finished, since nothing was written.
+            If TienePermisosEditar() = False Then DarMensaje("NO TIENE PERMISOS PARA GRABAR") : Return False
             If ComprobarDatos() = False Then Return False
 
             ' A text that is not a date throws here and ends in the catch block, which returns
