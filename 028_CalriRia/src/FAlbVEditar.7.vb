@@ -384,7 +384,7 @@ Partial Public Class FAlbVEditar
             'Cuando entro en la nueva línea selecciono el código de artículo
             If e.RowIndex > 0 Then
                 If Me.CoCodigo.Visible Then Exit Sub
-                If LineaEstaVacia(e.RowIndex) And (e.ColumnIndex > _ColUdPedido Or StrGrLineas.DataGr.Item(_ColCodArticulo, e.RowIndex - 1).Value.ToString = "") Then
+                If LineaEstaVacia(e.RowIndex) AndAlso (e.ColumnIndex > _ColUdPedido OrElse TextoCelda(_ColCodArticulo, e.RowIndex - 1) = "") Then
                 End If
             End If
         Catch ex As Exception
@@ -393,6 +393,7 @@ Partial Public Class FAlbVEditar
     End Sub
 
     Private Sub DataGrLineas_UserDeletingRow(ByVal sender As Object, ByVal e As DataGridViewRowCancelEventArgs) Handles StrGrLineas.UserDeletingRow
+        e.Cancel = True
         Try
             ' Column 1 holds the stored line number. When it is 0, the user must type one, and an
             ' empty or non-numeric answer cancels the delete.
@@ -474,7 +475,7 @@ Partial Public Class FAlbVEditar
                 Rellenar()
             End If
         Catch ex As Exception
-
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
