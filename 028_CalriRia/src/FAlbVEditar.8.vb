@@ -685,7 +685,8 @@ Partial Public Class FAlbVEditar
 
                         If OldLinea >= 0 Then
                             StrGrLineas.StrGr.Rows(OldLinea).Selected = True
-                            RellenaDetalle(OldLinea + 1)
+                            Dim LineaSeleccionada As Integer = StrGrLineas.DataGr.Item(_ColLinea, OldLinea).Value.ToString.A_Integer
+                            If LineaSeleccionada > 0 Then RellenaDetalle(LineaSeleccionada)
                         End If
 
                     End If
