@@ -170,7 +170,7 @@ Partial Public Class FAlbVEditar
             ' Access needs a saved document code.
             If _CodigoPedido <> "" Then
                 Dim idAcceso As Integer = TIdAcceso.Text.A_Integer()
-                _core.Empresa.Docs.AlbV.RegistrarAcceso(_CodigoPedido, idAcceso)
+                If Not _core.Empresa.Docs.AlbV.RegistrarAcceso(_CodigoPedido, idAcceso) Then Exit Sub
                 ' Zero is shown as an empty box.
                 If idAcceso = 0 Then
                     TIdAcceso.Text = ""
@@ -181,6 +181,7 @@ Partial Public Class FAlbVEditar
                 SW.Util.DarMensaje("Grabe antes el documento")
             End If
         Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
