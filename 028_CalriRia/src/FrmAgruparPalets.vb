@@ -594,7 +594,7 @@ Public Class FrmAgruparPalets
 
             ' _tl is Nothing only if Rellenar has never run, which means nothing has been scanned
             ' or reset yet.
-            If (_tl Is Nothing OrElse _dtLecturas Is Nothing OrElse _dtLecturas.Rows.Count = 0) Then
+            If (_tl Is Nothing OrElse _dtLecturas Is Nothing OrElse _dtLecturas.Rows.Count = 0 OrElse _dtLecturas.Select("ID <> ''").Length = 0) Then
 
                 MsgBox("No hay lecturas. Grabación cancelada")
 
@@ -767,8 +767,9 @@ Public Class FrmAgruparPalets
         If _grid Is Nothing Then _grid = New DorraLor.XtraGridManager(GridResumen, _core.dbE, "AgrupResumen", "Evdebex", "")
 
         TNCajas.Text = ""
+        TPesoNeto.Text = ""
 
-        ' TNCajas is blanked first, so it stays empty when there are no readings.
+        ' TNCajas and TPesoNeto are blanked first, so they stay empty when there are no readings.
         If _dtLecturas Is Nothing OrElse _dtLecturas.Rows.Count = 0 Then
             _grid.VaciarLista()
 
