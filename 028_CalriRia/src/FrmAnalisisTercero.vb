@@ -59,12 +59,12 @@ Public Class FrmAnalisisTercero
             ' With no client type the sales tab is hidden. With no supplier type the purchases tab
             ' below is hidden.
             If strTipoCliente = "" Then
-                XtraTabPageVentas.Visible = False
+                XtraTabPageVentas.PageVisible = False
             End If
             Dim strTipoProveedor As String = oDR_("cod_tipo_p").ToString
             TTipoPro.Text = strTipoProveedor
             If strTipoProveedor = "" Then
-                XtraTabPageCompras.Visible = False
+                XtraTabPageCompras.PageVisible = False
             End If
 
             TContacto.Text = oDR_("cONTACTO").ToString
@@ -118,7 +118,7 @@ Public Class FrmAnalisisTercero
         Try
             If TEmail.Text <> "" Then EjecutarArchivo(TEmail.Text, "", "", ProcessWindowStyle.Normal, "open", 0)
         Catch ex As Exception
-
+            MostrarError(ex, "")
         End Try
     End Sub
 
@@ -206,7 +206,7 @@ Public Class FrmAnalisisTercero
                     aStrSQL &= ",L.COD_ARTICULO ,A.NOMBRE,A.Familia,L.TIPO_PRECIO,A.UD_FACT"
                 End If
 
-                aStrSQL &= $" ORDER BY {cMes_}"
+                aStrSQL &= $" ORDER BY YEAR({cCampo_}),LEN({cMes_}),{cMes_}"
 
                 Return _strGridCompras.RellenaLista(
                     nombrefichero,
@@ -279,7 +279,7 @@ Public Class FrmAnalisisTercero
                     aStrSQL &= ",L.COD_ARTICULO ,A.NOMBRE,A.Familia,L.TIPO_PRECIO,A.UD_FACT"
                 End If
 
-                aStrSQL &= $" ORDER BY {cMes_}"
+                aStrSQL &= $" ORDER BY YEAR({cCampo_}),LEN({cMes_}),{cMes_}"
 
                 Return _strGridVentas.RellenaLista(
                     nombrefichero,
