@@ -106,6 +106,7 @@ Public Class FrmAsistenteAgrupacionPalets
                 SW.Util.DarMensaje("Falta!")
             End If
         Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -158,7 +159,11 @@ Public Class FrmAsistenteAgrupacionPalets
         Try
             ' The pen is centred on the edges of ClientRectangle, so with _borde = 8 only about 4
             ' pixels show inside the picture.
-            If ChPaletCajas.Checked Then e.Graphics.DrawRectangle(New Pen(Brushes.Red, _borde), PictCarton.ClientRectangle)
+            If ChPaletCajas.Checked Then
+                Using pen As New Pen(Brushes.Red, _borde)
+                    e.Graphics.DrawRectangle(pen, PictCarton.ClientRectangle)
+                End Using
+            End If
         Catch ex As Exception
         End Try
     End Sub
