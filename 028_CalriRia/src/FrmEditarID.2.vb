@@ -114,7 +114,7 @@ Partial Public Class FrmEditarID
             TIdInicial.Text = _dr("ID_INICIAL").ToString
             TMarca.Text = _dr("MARCA").ToString
 
-            If IsDate(_dr("Fecha_CAD")) Then TFechaCaducidad.Text = Format(_dr("Fecha_CAD"), "dd/MM/yyyy")
+            If IsDate(_dr("Fecha_CAD")) Then TFechaCaducidad.Text = Format(_dr("Fecha_CAD"), "dd/MM/yyyy") Else TFechaCaducidad.Text = ""
 
             If IsDate(_dr("Fecha_PREF")) Then
                 TFechaPref.Text = Format(_dr("Fecha_PREF"), "dd/MM/yyyy")
@@ -290,17 +290,26 @@ Partial Public Class FrmEditarID
             If TParteOrigen.Text = "" Then
                 TParteOrigen.Visible = False
                 LParteOrigen.Visible = False
+            Else
+                TParteOrigen.Visible = True
+                LParteOrigen.Visible = True
             End If
             TOpOrigen.Text = _dr("OpOrigen").ToString
             If TOpOrigen.Text = "" Then
                 TOpOrigen.Visible = False
                 LOpOrigen.Visible = False
+            Else
+                TOpOrigen.Visible = True
+                LOpOrigen.Visible = True
             End If
 
             TOtOrigen.Text = _dr("OtOrigen").ToString
             If TOtOrigen.Text = "" Then
                 TOtOrigen.Visible = False
                 LOtOrigen.Visible = False
+            Else
+                TOtOrigen.Visible = True
+                LOtOrigen.Visible = True
             End If
 
             TOperario.Text = _dr("COD_PERSONAL").ToString
@@ -308,6 +317,9 @@ Partial Public Class FrmEditarID
             If TOperario.Text = "" Then
                 TOperario.Visible = False
                 LOperario.Visible = False
+            Else
+                TOperario.Visible = True
+                LOperario.Visible = True
             End If
 
             Dim Coste_des As Decimal = _core.dbE.A_Decimal(_dr("COSTE_DESH_KG"))
@@ -317,17 +329,26 @@ Partial Public Class FrmEditarID
             If TParteDestino.Text = "" Then
                 TParteDestino.Visible = False
                 LParteDestino.Visible = False
+            Else
+                TParteDestino.Visible = True
+                LParteDestino.Visible = True
             End If
             TOpDestino.Text = _dr("OpDestino").ToString
             If TOpDestino.Text = "" Then
                 TOpDestino.Visible = False
                 LOpDestino.Visible = False
+            Else
+                TOpDestino.Visible = True
+                LOpDestino.Visible = True
             End If
 
             TOtDestino.Text = _dr("OtDestino").ToString
             If TOtDestino.Text = "" Then
                 TOtDestino.Visible = False
                 LOtDestino.Visible = False
+            Else
+                TOtDestino.Visible = True
+                LOtDestino.Visible = True
             End If
 
             If IsDate(_dr("Fecha_Entrada")) Then
