@@ -17,6 +17,8 @@ Partial Public Class FrmEditarID
                 ' quantity of 120 at a price of 1.50 gives 180.00.
                 fImporte = DimeCantidadParaImporte() * fPrecio
                 TImporteCompra.Text = Format(fImporte, _core.FormatoEur)
+                LImporteCompra.Visible = True
+                TImporteCompra.Visible = True
             End If
 
 
@@ -62,6 +64,11 @@ Partial Public Class FrmEditarID
                 ' The finished-product amount copies the formatted sale amount, so the two always
                 ' show the same text.
                 TImportePT.Text = TimporteVenta.Text
+                LImporteVenta.Visible = True
+                TimporteVenta.Visible = True
+                TPrecioPT.Visible = True
+                TImportePT.Visible = True
+                LImportePT.Visible = True
             End If
         Catch ex As Exception
         End Try
@@ -151,6 +158,8 @@ Partial Public Class FrmEditarID
                 Dim fImporte As Decimal
                 fImporte = DimeCantidadParaImporte() * fPrecio
                 TImporteMP.Text = Format(fImporte, _core.FormatoEur)
+                LImporteMP.Visible = True
+                TImporteMP.Visible = True
             End If
 
 
