@@ -206,6 +206,12 @@ Public Class FrmExpSeleccionaLinea
         PulsarCancelar()
     End Sub
 
+    Private Sub FExpSeleccionaLinea_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If Me.DialogResult <> Windows.Forms.DialogResult.OK Then
+            z_Linea = 0
+        End If
+    End Sub
+
     ''' <summary>
     ''' El usuario pulsa cancelar
     ''' </summary>
