@@ -134,6 +134,7 @@ Public Class FrmIncidencia
                 MsgBox("ID INCORRECTO")
                 Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 Me.Close()
+                Return
             End If
 
             If Me.z_Incidencia = "" Then
