@@ -84,6 +84,8 @@ Public Class FrmOpEtArticulo
     End Function
 
     Private Sub BCancelar_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles BCancelar.Click
+        Me.Articulo = ""
+        Me.Despiece = ""
         Me.Close()
     End Sub
 
@@ -179,12 +181,13 @@ Public Class FrmOpEtArticulo
 
             RellenaDespieces()
             ' A lone breakdown is selected automatically. SetSelected raises
-            ' LDespiece_SelectedIndexChanged, which fills the component list before the call below
-            ' fills it again.
+            ' LDespiece_SelectedIndexChanged, which fills the component list. Otherwise the list
+            ' stays empty until a breakdown is chosen.
             If Me.LDespiece.Items.Count = 1 Then
                 Me.LDespiece.SetSelected(0, True)
+            Else
+                Me.LListaDespiece.Items.Clear()
             End If
-            Me.RellenaListaDespiece()
 
         Catch ex As Exception
 
@@ -198,7 +201,7 @@ Public Class FrmOpEtArticulo
     End Sub
 
     Private Sub LListaDespiece_SelectedIndexChanged(eventSender As System.Object, eventArgs As System.EventArgs) Handles LListaDespiece.SelectedIndexChanged
-        Me.RellenaListaDespiece()
+        ' Selecting a component does not change the list contents.
     End Sub
 
 End Class
