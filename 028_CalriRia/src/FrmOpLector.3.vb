@@ -344,6 +344,7 @@ Partial Public Class FrmOpLector
                     If Not Admitida Then
                         lUbiAdm = lUbiAdm.Replace(";", vbCrLf)
                         _core.Utilidades.W_Ko("Ubicación no válida: " & _UbicacionActual & vbCrLf & "Admitidas: " & vbCrLf & lUbiAdm, 0, False)
+                        _UbicacionActual = ""
                         Return False
                     End If
                 End If
