@@ -478,6 +478,7 @@ Partial Public Class FrmOpLector
                             Dim logist As __Logistica = __Logistica.__NuevaLogistica_CT(_core, CodigoComp, 0, PesoTotal, cajas)
                             If _core.empresa.Docs.AlbV.Lineas.Incrementar(_CodPedidoActual, CodigoComp, logist, , cajas, cajas) Then
                                 IncrementaLinea(CodigoComp, cajas, PesoTotal)
+                                Return True
                             Else
                                 LInfo.Text = _CodPedidoActual & " FALLO"
                             End If
