@@ -583,14 +583,14 @@ Partial Public Class FrmOpLector
 			Dim FArchivadoSerie As Date = Nothing
 			Dim CodPedidoOri As String = "", CodPedidoRef As String = ""
 			Dim SerieAlb As String = "", NAlb As String = ""
-			__estaCerrado = _core.Empresa.Docs.AlbV.EstaCerrado(CodPedido, FArchivadoSerie, existe, eliminado, CodPedidoOri, CodPedidoRef, SerieAlb, NAlb)
-			LArtFacturacion.Visible = False
-			LArtFacturacion.Text = ""
 			' From here on, the code shown and used is upper-cased with S replaced by 5 and C by
 			' 0. For example, "s12c" becomes "5120".
 			CodPedido = CodPedido.ToUpper	  'Por si actuamos sobre el último expedido.
 			CodPedido = CodPedido.Replace("S", "5")	  'Truco doble S... to cinco
 			CodPedido = CodPedido.Replace("C", "0")	  'Truco doble C.... to 0
+			__estaCerrado = _core.Empresa.Docs.AlbV.EstaCerrado(CodPedido, FArchivadoSerie, existe, eliminado, CodPedidoOri, CodPedidoRef, SerieAlb, NAlb)
+			LArtFacturacion.Visible = False
+			LArtFacturacion.Text = ""
 			If Not (existe) Then
 				DarInfo(False, "El pedido " & CodPedido & " no existe")
 				Return False
