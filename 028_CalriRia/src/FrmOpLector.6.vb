@@ -12,17 +12,18 @@ Partial Public Class FrmOpLector
     ''' </summary>
     Private Sub BComprobarArticulos_Click(sender As Object, e As EventArgs) Handles BComprobarArticulos.Click
         Try
-            Dim Opl As CalriRia.FrmOpLectorExpComprArticulos = New FrmOpLectorExpComprArticulos(_core)
+            Using Opl As CalriRia.FrmOpLectorExpComprArticulos = New FrmOpLectorExpComprArticulos(_core)
 
-            Dim Resp As DialogResult = Opl.ShowDialog()
-            If Resp = Windows.Forms.DialogResult.OK Then
-                Dim nIds As Integer = Opl.LV.Items.Count
-                For i As Integer = 0 To nIds - 1
-                    Dim iId As String = Opl.LV.Items(i).Text
-                    ProcesarId(iId, False, 0, False, "")
+                Dim Resp As DialogResult = Opl.ShowDialog()
+                If Resp = Windows.Forms.DialogResult.OK Then
+                    Dim nIds As Integer = Opl.LV.Items.Count
+                    For i As Integer = 0 To nIds - 1
+                        Dim iId As String = Opl.LV.Items(i).Text
+                        ProcesarId(iId, False, 0, False, "")
 
-                Next
-            End If
+                    Next
+                End If
+            End Using
 
         Catch ex As Exception
             SW.Util.MostrarError(ex)
@@ -185,11 +186,11 @@ Partial Public Class FrmOpLector
                     If _core.dbE.EjecutarSql(Sql, False) Then
                         ' The unit counter advances only when the UPDATE succeeds.
                         IncrementaUd(1)
+                        PasarIdALista(False)
                     Else
                         Lista_NuevoElemento("Error expedición " & CodPedido, True)
                     End If
 
-                    PasarIdALista(True)
                     Return True
 
                 Case Else
@@ -328,8 +329,8 @@ Partial Public Class FrmOpLector
 
             Dim mCod As String = ""
 
-            ' The prompt repeats until mCod converts to a non-zero integer. Each pass starts from
-            ' the label's current text.
+            ' The prompt repeats until mCod converts to a non-zero integer or the prompt is
+            ' cancelled. Each pass starts from the label's current text.
             While mCod.A_Integer = 0
 
                 mCod = LNCajasPalet.Text
@@ -339,6 +340,8 @@ Partial Public Class FrmOpLector
 
                 If Solicitar Then
                     LNCajasPalet.Text = mCod
+                Else
+                    Exit While
                 End If
             End While
 
@@ -494,27 +497,30 @@ Partial Public Class FrmOpLector
                         Dim V As Integer
                         Dim pb As DorraLor.XF_BarraProgreso = New XF_BarraProgreso("Moviendo elementos a INVENTARIO", "", dt.Rows.Count, 75)
                         pb.Show()
-                        For Each row As DataRow In dt.Rows
-                            ' V counts the rows visited and drives both the progress bar and the
-                            ' final message.
-                            V += 1
-                            pb.Valor(V, V.ToString)
-                            Dim Id As String = row.Item(0).ToString()
-                            ' The location is uppercased before the leading C is stripped, so a
-                            ' lowercase "c" is stripped too. For example, "C0102" becomes
-                            ' "INV0102" and "B03" becomes "INVB03".
-                            Dim Ubicacion As String = row.Item(1).ToString.ToUpper
-                            If Ubicacion <> "" Then
-                                If Ubicacion.Substring(0, 1) = "C" Then
-                                    Ubicacion = Ubicacion.Substring(1)
+                        Try
+                            For Each row As DataRow In dt.Rows
+                                ' V counts the rows visited and drives both the progress bar and the
+                                ' final message.
+                                V += 1
+                                pb.Valor(V, V.ToString)
+                                Dim Id As String = row.Item(0).ToString()
+                                ' The location is uppercased before the leading C is stripped, so a
+                                ' lowercase "c" is stripped too. For example, "C0102" becomes
+                                ' "INV0102" and "B03" becomes "INVB03".
+                                Dim Ubicacion As String = row.Item(1).ToString.ToUpper
+                                If Ubicacion <> "" Then
+                                    If Ubicacion.Substring(0, 1) = "C" Then
+                                        Ubicacion = Ubicacion.Substring(1)
+                                    End If
                                 End If
-                            End If
-                            Ubicacion = "INV" & Ubicacion
-                            If _core.Empresa.ProduccionElementos.CambiarUbicacion(Id, Ubicacion, False, "", "", "") Then
+                                Ubicacion = "INV" & Ubicacion
+                                If _core.Empresa.ProduccionElementos.CambiarUbicacion(Id, Ubicacion, False, "", "", "") Then
 
-                            End If
-                        Next
-                        pb.Close()
+                                End If
+                            Next
+                        Finally
+                            pb.Close()
+                        End Try
                         _core.Utilidades.W_Ok(V & " elementos actualizados." & vbCrLf & "ESCANEE LOS ELEMENTOS DE " & _UbicacionActual, 0)
                     End If
 
@@ -527,6 +533,7 @@ Partial Public Class FrmOpLector
             End If
 
         Catch ex As Exception
+            SW.Util.MostrarError(ex)
         End Try
     End Sub
 
