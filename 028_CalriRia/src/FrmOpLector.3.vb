@@ -144,8 +144,9 @@ Partial Public Class FrmOpLector
             ' The mini view is modal. When it closes, this form closes too, so in mini mode the
             ' whole session runs in the mini view.
             If _iniciarMini Then
-                Dim fl As New FrmOpLectorMini(Me)
-                fl.ShowDialog()
+                Using fl As New FrmOpLectorMini(Me)
+                    fl.ShowDialog()
+                End Using
                 Close()
             End If
 

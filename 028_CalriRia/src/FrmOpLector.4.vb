@@ -191,8 +191,9 @@ Partial Public Class FrmOpLector
                         ' With no Return, "MN", "PT", "MC", a cancelled or empty "ML", and "99"
                         ' without an order all end at the "NO PROCESADO" message and return False.
                         Case "MN" 'FORMULARIO DE ENTRADA MANUAL DE IDS
-                            Dim flec As New FrmOpLectorMini(Me)
-                            flec.ShowDialog()
+                            Using flec As New FrmOpLectorMini(Me)
+                                flec.ShowDialog()
+                            End Using
 
                         Case "ML" 'ENTRADA MOLECULAR
                             Dim cjt As String = ""

@@ -10,6 +10,10 @@ Public Class FrmOpLectorMini
         _fExp = fExp_
     End Sub
 
+    Private Sub FrmOpLectorMini_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        _fExp = Nothing
+    End Sub
+
     Private Sub XF_ExpLectorPocket_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ColocarTextosInfo()
@@ -74,7 +78,9 @@ Public Class FrmOpLectorMini
 
     Private Sub LLog_DoubleClick(sender As Object, e As EventArgs) Handles LLog.DoubleClick
         Try
-            MsgBox(LLog.SelectedItem.ToString)
+            If LLog.SelectedItem IsNot Nothing Then
+                MsgBox(LLog.SelectedItem.ToString)
+            End If
             ' Focus returns to the input so the next scan is not lost.
             TId.Focus()
             TId.SelectAll()
