@@ -275,7 +275,7 @@ Partial Public Class FrmOpMercanciaColgada
             ' personnel, lot 0, article MERMAS).
             If KgMerma = 0 Then
             Else
-                If Math.Abs(PesoNeto - Visor1.PesoNeto) < KgMerma And GenerarET And Id <> IdOriginal Then
+                If Math.Abs(PesoNeto - Visor1.PesoNeto) < KgMerma And GenerarET And Id <> "" And Id <> IdOriginal Then
                     If _core.Empresa.ProduccionElementos.Actualizar(IdOriginal, {"FECHA_ENTRADA", "COD_PERSONAL", "LOTE", "COD_ARTICULO"},
                                                     {Fecha, "MERMA", 0, "MERMAS"}, Nothing) Then
                     Else
