@@ -63,7 +63,6 @@ Partial Public Class FrmOpMercanciaColgada
 					Dim SQL As String = "SELECT COD_ARTICULO,SIGES_NMLINEA AS LINEA,CONCEPTO FROM " & _core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO=" & Pedido.SQL_EntreComillas() & " ORDER BY SIGES_NMLINEA"
 					Dim SeleccionLin As String = _core.dbE.WPantalla_Seleccion(SQL, "Seleccione artículo,", "", "", False, 2)
 					If SeleccionLin <> "" Then
-						LNumLinea.Text = ""
 						Seleccion = SL.Datos.VCad(SeleccionLin, "~")
 						NumLinea = SeleccionLin.A_Integer()
 						' An order line with no article lets the operator type one. A known code
@@ -243,7 +242,7 @@ Partial Public Class FrmOpMercanciaColgada
 				sqlInsert = _core.dbE.SQL.ColocarCampoINSERT(sqlInsert, "REPARTIDOR", datosDeAux(0).ToString(), True)
 				sqlInsert = _core.dbE.SQL.ColocarCampoINSERT(sqlInsert, "RUTA", datosDeAux(1).ToString(), True)
 				sqlInsert = _core.dbE.SQL.ColocarCampoINSERT(sqlInsert, "AGENTE", datosDeAux(2).ToString(), True)
-				sqlInsert = _core.dbE.SQL.ColocarCampoINSERT(sqlInsert, "FECHA_ENTREGA", _core.dbE.SQL.A_Fecha(CDate(datosDeAux(3).ToString)), False)
+				If Convert.ToString(datosDeAux(3)) <> "" Then sqlInsert = _core.dbE.SQL.ColocarCampoINSERT(sqlInsert, "FECHA_ENTREGA", _core.dbE.SQL.A_Fecha(CDate(datosDeAux(3).ToString)), False)
 			End If
 			' Reports success only when the insert executes.
 			If _core.dbE.EjecutarSql(sqlInsert) Then Return True
@@ -342,38 +341,39 @@ Partial Public Class FrmOpMercanciaColgada
 						TId.Focus()
 						Return False
 					End If
-					Dim FLista As New FrmOpIds
-					If FLista.ShowDialog() = Windows.Forms.DialogResult.OK Then
-						Dim Partes As Integer = FLista.Lista.Items.Count
-						If Partes > 0 Then
-							' The scale net is shared equally across the listed IDs. For example,
-							' 90 kg over 3 IDs sets 30 kg for each save.
-							Dim QuePeso As Decimal = PesoDadoNeto / Partes
-							For Each IdLista As String In FLista.Lista.Items
-								TId.Text = IdLista
-								' Unless accumulation is checked, the pallet, box and unit counts
-								' are reset before each save. After the loop, one pallet and the
-								' original pallet tare are put back.
+					Using FLista As New FrmOpIds
+						If FLista.ShowDialog() = Windows.Forms.DialogResult.OK Then
+							Dim Partes As Integer = FLista.Lista.Items.Count
+							If Partes > 0 Then
+								' The scale net is shared equally across the listed IDs. For example,
+								' 90 kg over 3 IDs sets 30 kg for each save.
+								Dim QuePeso As Decimal = PesoDadoNeto / Partes
+								For Each IdLista As String In FLista.Lista.Items
+									TId.Text = IdLista
+									' Unless accumulation is checked, the pallet, box and unit counts
+									' are reset before each save. After the loop, one pallet and the
+									' original pallet tare are put back.
+									If Not ChAcumularEnTaraPesoBrutoAnterior.Checked Then
+										Visor1.Logistica.NumeroPalets = 0
+										Visor1.Logistica.NumeroCajas = 0
+										Visor1.Logistica.NumeroUnidadesDato = 0
+									End If
+									Visor1.Logistica.PesoBrutoVisor = QuePeso
+									BGrabar_Click(BGrabar, New EventArgs)
+								Next
 								If Not ChAcumularEnTaraPesoBrutoAnterior.Checked Then
-									Visor1.Logistica.NumeroPalets = 0
-									Visor1.Logistica.NumeroCajas = 0
-									Visor1.Logistica.NumeroUnidadesDato = 0
+									Visor1.Logistica.NumeroPalets = 1
+									Visor1.Logistica.TaraPalet = TaraPalet
 								End If
-								Visor1.Logistica.PesoBrutoVisor = QuePeso
-								BGrabar_Click(BGrabar, New EventArgs)
-							Next
-							If Not ChAcumularEnTaraPesoBrutoAnterior.Checked Then
-								Visor1.Logistica.NumeroPalets = 1
-								Visor1.Logistica.TaraPalet = TaraPalet
 							End If
 						End If
-					End If
+					End Using
 					TId.Text = ""
 					TId.Focus()
 					' Returns False so the Finally block does not save again; each split ID was
 					' already saved inside the loop.
 					Return False
-				ElseIf id.Length <= 3 AndAlso id.Substring(0, 1).ToUpper = "U" Then
+				ElseIf id.Length <= 4 AndAlso id.Substring(0, 1).ToUpper = "U" Then
 					Dim Unidades As String = id.Substring(1)
 					If IsNumeric(Unidades) Then
 						Dim iUnidades As Integer = Unidades.A_Integer()
@@ -496,9 +496,10 @@ Partial Public Class FrmOpMercanciaColgada
 			' Under slaughter program 2, numeric IDs shorter than 10 digits are mapped to an
 			' element ID.
 			If IsNumeric(Id) AndAlso Id.Length < 10 AndAlso _ProgramaMatanza = 2 Then
+				Dim IdPrevio As String = Id
 				Id = _core.Empresa.MatV.Partidas.Lineas.DimeIdElem(CInt(Id), 100)
 				If Id = "" Then
-					_core.Utilidades.W_Ko("ID Incorrecto: " & Id, 0, False)
+					_core.Utilidades.W_Ko("ID Incorrecto: " & IdPrevio, 0, False)
 					Return ""
 				End If
 			End If
