@@ -163,6 +163,7 @@ Partial Class FrmSeleccionarCaja
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(975, 373)
         Me.ControlBox = False
+        Me.KeyPreview = True
         Me.Controls.Add(Me.LObs4)
         Me.Controls.Add(Me.LObs3)
         Me.Controls.Add(Me.LObs2)
