@@ -33,9 +33,9 @@ Public Class FrmSeleccionarCaja
                 Case Keys.F3
                     Call BCaja2_Click(Nothing, Nothing)
                 Case Keys.F4
-                    Call BCaja3_Click(Nothing, Nothing)
+                    If BCaja3.Visible Then Call BCaja3_Click(Nothing, Nothing)
                 Case Keys.F5
-                    Call BCaja4_Click(Nothing, Nothing)
+                    If BCaja4.Visible Then Call BCaja4_Click(Nothing, Nothing)
                 Case Keys.Escape
                     Me.DialogResult = Windows.Forms.DialogResult.Cancel
                     Me.Close()
