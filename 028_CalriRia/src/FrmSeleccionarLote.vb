@@ -35,7 +35,9 @@ Public Class FrmSeleccionarLote
     Private Sub FDatosDespiece_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             Select Case e.KeyCode
-                Case Keys.F3 : BAceptar_Click(Nothing, Nothing)
+                Case Keys.F3
+                    If TCliente.Text <> "" Then TCliente_Leave(Nothing, Nothing)
+                    BAceptar_Click(Nothing, Nothing)
                 Case Keys.Escape : BCancelar_Click(Nothing, Nothing)
                 Case Keys.F5 : BLote_Click(Nothing, Nothing)
                 Case Keys.F6 : BLote2_Click(Nothing, Nothing)
