@@ -28,16 +28,17 @@ Public Class FrmValidarEncolado
             _te = New StrTextExtractor.__TextExtractor(_core.dbE.TipoConexion, _core.dbE.CnxCadenaCompleta, _core.dbE.CnxNombre, My.Application.Info.DirectoryPath & "\StrTextExtractor.XmlDiccionario")
             ' RellenaLista reads this text back with CDate, so the format must parse under the
             ' current culture.
-            TFecha.Text = Format(Now(), "dd/MM/yyyy")
+            TFecha.Text = Now().ToShortDateString()
             TDocScanEncol_Ruta.Text = _core.ParametroConfiguracion("DocScanEncol_Ruta")
             TDocScanEncol_Filtro.Text = _core.ParametroConfiguracion("DocScanEncol_Filtro")
 
             ' The watcher starts before the first fill, so a failing list does not stop folder
-            ' monitoring. Errors here are swallowed without a message.
+            ' monitoring. Errors here are shown to the user.
             Iniciar()
 
             RellenaLista()
         Catch ex As Exception
+            SW.Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -170,6 +171,7 @@ Public Class FrmValidarEncolado
                 ' Any result above zero counts as success.
                 If _te.Documentos.Procesar(id, Nothing, Nothing) > 0 Then
                     _core.Utilidades.W_Ok("Ok", 2000)
+                    RellenaLista()
                     Return True
                 Else
                     _core.Utilidades.W_Ko("Error procesando", 6000, False)
