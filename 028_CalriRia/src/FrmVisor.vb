@@ -13,6 +13,7 @@ Public Class FrmVisor
             ' Starts the viewer in PZ registration mode.
             StrVisor1.IniciarVisor(_core, __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.PZ, True)
         Catch ex As Exception
+            SW.Util.MostrarError(ex)
 
         End Try
 
