@@ -358,12 +358,12 @@ Public Class StrEtiquetado
             Else
                 If _core Is Nothing Then Exit Sub
                 Dim info = ""
-                Call ComprobarEtiquetadora(False, info)
                 Dim codigo = SL.Datos.VCad(nombre)
                 ' A non-numeric code is shown in red with the indicator, and it is not loaded as
                 ' the current machine.
                 If IsNumeric(codigo) Then
                     _core.Utilidades.Etiquetado.CargarDatoEtiquetadora(CInt(codigo))
+                    Call ComprobarEtiquetadora(False, info)
                     LEtiquetadora.ForeColor = Color.DarkGreen
                     LEtiquetadora.Text = codigo
                 Else
