@@ -234,6 +234,9 @@ Partial Public Class StrVisor
 
 
     Private Function RellenaLogistica() As Boolean
+        ' A call made while a refresh is already in progress returns True at once instead of
+        ' redoing the work. The Finally block does not run for that call.
+        If _RellenandoLogistica AndAlso _Logistica IsNot Nothing Then Return True
         Try
             ' With no Logistica, the record type labels are cleared and False is returned. Every
             ' other panel keeps whatever text it had.
@@ -242,9 +245,6 @@ Partial Public Class StrVisor
                 BTipoRegistro.Text = ""
                 Return False
             End If
-            ' A call made while a refresh is already in progress returns True at once instead of
-            ' redoing the work. The Finally block still runs for that call.
-            If _RellenandoLogistica Then Return True
             ' LRellenando is hidden and repainted right away, before the panels are filled. The
             ' Finally block shows it again on success, on error and on early return.
             LRellenando.Visible = False
@@ -274,7 +274,7 @@ Partial Public Class StrVisor
                 If _Logistica.TaraPalets = 0 Then
                     LTaraPalets.Text = ""
                 Else
-                    LTaraPalets.Text = "+" & Format(_Logistica.TaraPalets, FormatoPeso) & " " & Me.LTipoRegistro.Text
+                    LTaraPalets.Text = "+" & Format(_Logistica.TaraPalets, FormatoPeso) & " PL"
                 End If
             Else
                 LTaraPalets.Text = ""
