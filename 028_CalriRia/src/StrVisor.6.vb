@@ -396,7 +396,7 @@ Partial Public Class StrVisor
 
             Dim txt As String
             txt = Format(PesoBrutoVisor, Logistica.FormatoPeso)
-            If TPesoBrutoVisor.Text = txt Then
+            If PesoBrutoVisor - TPesoBrutoVisor.Text.A_Decimal <> 0 Then
                 TPesoBrutoVisor.Text = txt
             End If
             lblPesoNeto.Refresh()
