@@ -98,9 +98,9 @@ Partial Public Class __Core
                     FormatoEti = FormatoEti.Replace("{RUTA}", cc("COD_RUTA").ToString)
 
                     ' The order lines are only queried when {LOTE} is present. The query reads
-                    ' LOTE from lines with a non-null lot, ordered by SIGES_NMLINEA.
+                    ' LOTE of the last line (highest SIGES_NMLINEA) with a non-null lot.
                     If InStr(FormatoEti, "{LOTE}") > 0 Then
-                        Dim vloteUltimoLote As String = _core.dbE.DimeValorCampo("SELECT LOTE FROM " & tablaAlbVLinea & " WHERE COD_PEDIDO=" & CodPedido.SQL_EntreComillas & " AND LOTE IS NOT NULL ORDER BY SIGES_NMLINEA")
+                        Dim vloteUltimoLote As String = _core.dbE.DimeValorCampo("SELECT LOTE FROM " & tablaAlbVLinea & " WHERE COD_PEDIDO=" & CodPedido.SQL_EntreComillas & " AND LOTE IS NOT NULL ORDER BY SIGES_NMLINEA DESC")
                         FormatoEti = FormatoEti.Replace("{LOTE}", vloteUltimoLote)
                     End If
 
