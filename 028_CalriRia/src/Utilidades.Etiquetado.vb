@@ -387,6 +387,8 @@ Partial Public Class __Core
                         ' An order code overrides the client and centre passed in. The direct
                         ' Cliente and Centro lookups below run only when there is no order.
                         codCliente = ___DimeCodTercero(codPedidoVenta, , tipoTercero, codCentro)
+                        respCodCliente = codCliente
+                        respCodCentro = codCentro
 
                         formatoEti = _core.Utilidades.Etiquetado.ReemplazarVariablesAlbV(formatoEti, codPedidoVenta)
                     Else
