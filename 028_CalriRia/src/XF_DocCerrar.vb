@@ -114,6 +114,7 @@ Public Class XF_DocCerrar
 
 
         Catch ex As Exception
+            SW.Util.MostrarError(ex)
 
         End Try
     End Sub
