@@ -69,14 +69,17 @@ Public Class XF_Lienzo
     Private _dib As SL.Dibujo.__Dibujo
     Private _imagen As Bitmap
     Private _vista As __Vista
+    Private _plumaBuscar As New Pen(Color.Green, 5)
 
     Public Function Dibujar() As Boolean
+        Dim g As Graphics = Nothing
         Try
-            Dim g As Graphics = Nothing
             ' The bitmap matches the picture box's client area, so each call replaces _imagen. A
             ' zero width or height (a minimized window) makes the Bitmap constructor throw, and
             ' the call returns False with the previous image kept.
+            Dim anterior As Bitmap = _imagen
             _imagen = New Bitmap(PictLienzo.ClientRectangle.Width, PictLienzo.ClientRectangle.Height)
+            If anterior IsNot Nothing Then anterior.Dispose()
             g = Graphics.FromImage(_imagen)
             g.FillRectangle(Brushes.White, screen)
             ' Shapes are painted over the white background, so this must come after the fill.
@@ -85,6 +88,8 @@ Public Class XF_Lienzo
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            If g IsNot Nothing Then g.Dispose()
         End Try
     End Function
 
@@ -109,6 +114,14 @@ Public Class XF_Lienzo
         End Try
     End Function
 
+    Private Function Coincide(ByVal texto As String, ByVal patron As String) As Boolean
+        Try
+            Return texto Like patron
+        Catch ex As ArgumentException
+            Return False
+        End Try
+    End Function
+
     Private Function DibujarObjeto(ByVal obj As __Objeto) As Boolean
         Try
             With obj
@@ -118,8 +131,8 @@ Public Class XF_Lienzo
                 ' wildcards. An empty search or an empty toolTip keeps the object's own pen.
                 If Me.TBuscar.Text <> "" AndAlso _
                    .toolTip <> "" AndAlso _
-                   .toolTip.ToUpper Like "*" & Me.TBuscar.Text.ToUpper & "*" Then
-                    pluma = New Pen(Color.Green, 5)
+                   Coincide(.toolTip.ToUpper, "*" & Me.TBuscar.Text.ToUpper & "*") Then
+                    pluma = _plumaBuscar
                 Else
                     pluma = .pluma
                 End If
@@ -347,7 +360,7 @@ Public Class XF_Lienzo
                 Util.DarMensaje("No hay imagen!")
             Else
                 ' This copies the bitmap as last drawn; it is not re-rendered first.
-                Clipboard.SetDataObject(_imagen)
+                Clipboard.SetDataObject(_imagen, True)
                 Util.DarMensaje("ok")
             End If
         Catch ex As Exception
