@@ -145,13 +145,12 @@ Partial Public Class XF_PesoBrutoPalet
         _reagrupacion = reagrupacion_
 
         ' An empty SSCC or the "{Monolote}"/"{Multilote}" markers are accepted only with
-        ' NuevoPalet; any other action shows a message and closes the form with Cancel.
+        ' NuevoPalet; any other action shows a message and the form closes with Cancel on load.
         Select Case _SSCC
             Case "", "{Monolote}", "{Multilote}"
                 If _accion <> Acciones.NuevoPalet Then
                     MsgBox("No se ha indicado el SSCC. Accion:" & _accion.ToString)
                     DialogResult = DialogResult.Cancel
-                    Close()
                 End If
             Case Else
 
@@ -243,6 +242,12 @@ Partial Public Class XF_PesoBrutoPalet
     Private Sub XF_PesoBrutoPalet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
+            If _SSCC = "" AndAlso _accion <> Acciones.NuevoPalet Then
+                DialogResult = DialogResult.Cancel
+                Close()
+                Return
+            End If
+
             ' Binds the current scale to the weight field, timer and read button before any fields
             ' are cleared.
             _core.Utilidades.Basculas.CargarBasculaActual(CoBasculas, CoTara, TPesoBruto, Nothing, Nothing, TimerPeso, BPesoBruto, LPesoRecibido, Nothing)
@@ -294,7 +299,7 @@ Partial Public Class XF_PesoBrutoPalet
         BNrsMat.Text = NrsMat
         ' When _fechaMat is not a date, TFechaMat keeps its previous text.
         If IsDate(_fechaMat) Then
-            TFechaMat.Text = Format(FechaMat, "d")
+            TFechaMat.Text = Format(CDate(_fechaMat), "d")
         End If
         BPaisDes.Text = PaisDes
         BNrsDes.Text = NrsDes
