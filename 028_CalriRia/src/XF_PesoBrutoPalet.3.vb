@@ -289,7 +289,7 @@ Partial Public Class XF_PesoBrutoPalet
                         If l_Lote = 0 Then
                             strUnidades = ""
 
-                            If SW.Util.StrInputBox("Nº de cajas", strUnidades, True) Then l_Lote = strUnidades
+                            If SW.Util.StrInputBox("Nº de cajas", strUnidades, True) Then l_Lote = strUnidades Else Continue Do
                         End If
 
                         ' The SSCC is generated once, on the first valid scan, so every item
