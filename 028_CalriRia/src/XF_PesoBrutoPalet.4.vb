@@ -136,7 +136,7 @@ Partial Public Class XF_PesoBrutoPalet
                     If regNumCajas <> 0 AndAlso
                        taraCaja = 0 Then
                         taraCaja = regTaraCajas / regNumCajas
-                    Else
+                    ElseIf taraCaja = 0 Then
                         taraCaja = regTaraCajas
                     End If
 
@@ -209,7 +209,7 @@ Partial Public Class XF_PesoBrutoPalet
                     If tipoCaja <> regTipoCaja Then tipoCaja = ""
                     If TTaraCaja.Text = "" Then
                         ' A difference of 0.0001 or more shows "Varias" instead of a single value.
-                        If Math.Abs(taraTotal - tarasCajas) >= 0.0001 Then
+                        If Math.Abs(taraCaja - tarasCajas) >= 0.0001 Then
                             TTaraCaja.Text = "Varias"
                         End If
                     End If
