@@ -22,7 +22,7 @@ Partial Public Class __Core
 
                         If tablaDetalle = "" Then tablaDetalle = _core.Empresa.ProduccionElementos.Tabla
 
-                        Dim sql As String = "UPDATE " & _core.Empresa.ProduccionElementos.Tabla & " SET PRECIO_COMPRA=L.PRECIO_EUR"
+                        Dim sql As String = "UPDATE E SET PRECIO_COMPRA=L.PRECIO_EUR"
                         sql &= " FROM " & tablaDetalle & " E JOIN TB_ALBC_LIN L ON E.CodPedidoCompra=L.COD_PEDIDO AND E.LinPedidoCompra=L.NUM_LINEA"
                         sql &= " WHERE L.PRECIO_EUR<>0 AND E.CodPedidoCompra=" & _DB.SQL.PonComillas(codPedido)
                         If linea > 0 Then sql &= " AND E.LinPedidoCompra=" & linea.ToString
