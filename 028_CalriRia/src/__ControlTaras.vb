@@ -182,6 +182,8 @@ Public Class __ControlTaras
 
             ColocaTara()
         Catch ex As Exception
+            _labelNombreTipo.Text = ""
+            MostrarError(ex, "")
         End Try
     End Sub
 
