@@ -50,13 +50,14 @@ Partial Public Class __Core
 
                         If tipoTercero = "" Then
                             If noDarMensajes = False Then MsgBox("Error al cerrar pedido: No tiene tipo de tercero")
+                            Return False
                         End If
 
                         Dim FechaCierreSql As Date
                         If Extensiones.A_Integer(_core.ParametroConfiguracion("AlbVGrabarHoraCierre")) <> 0 Then
                             FechaCierreSql = FechaCierre
                         Else
-                            FechaCierreSql = FechaCierre
+                            FechaCierreSql = FechaCierre.Date
                         End If
                         ' The closing date is validated only when AlbVComprFechaCierre is set.
                         If Extensiones.A_Boolean(_core.ParametroConfiguracion("AlbVComprFechaCierre")) Then
@@ -354,8 +355,7 @@ Partial Public Class __Core
                                 End If
                             End If
                         Else
-                            idAcceso = CInt(AccesoActual)
-                            Return True
+                            'Sin acceso asignado: continúo para seleccionarlo
                         End If
 
 
