@@ -18,9 +18,9 @@ Partial Public Class __Core
                 ''' </summary>
                 Public Function Calcula(CodPedido As String, Optional NoDarMensajes As Boolean = False, Optional RecalcularLineas As Boolean = False) As Boolean
 
+                    Dim Cur As Windows.Forms.Cursor = Windows.Forms.Cursor.Current
                     Try
 
-                        Dim Cur As Windows.Forms.Cursor = Windows.Forms.Cursor.Current
                         Windows.Forms.Cursor.Current = Cursors.WaitCursor
                         Dim Sql As String
                         Dim Res As Object()
@@ -285,6 +285,7 @@ Partial Public Class __Core
                     Catch ex As Exception
                         ' Any exception ends the recalculation where it happened, so rows already
                         ' deleted or inserted are not rolled back by this method.
+                        Windows.Forms.Cursor.Current = Cur
                         If Not NoDarMensajes Then SW.Util.MostrarError(ex, "")
                         Return False
                     End Try
