@@ -189,6 +189,7 @@ Partial Public Class __Core
                 f.Tag = "ControlEnvases"
                 If frmPadre Is Nothing Then
                     f.ShowDialog()
+                    f.Dispose()
                 Else
                     f.Show()
                 End If
