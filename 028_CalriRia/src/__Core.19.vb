@@ -274,7 +274,8 @@ Partial Public Class __Core
                       Conf.Motor = "DX"
                       Conf.ArchivoPdf = Archivo
                       Dim fmt As String = _core.ParametroConfiguracion(cod & "FmtEmail")
-                      ' Conf.Formato is empty here, so ImprimirPartida resolves the format from
+                      Conf.Formato = fmt
+                      ' When no email format is configured, ImprimirPartida resolves the format from
                       ' MV_Partida_FmtImpr or asks for one.
                       _core.Empresa.MatV.Partidas.ImprimirPartida(idPartida, Conf, False)
                     Case ".XLS", ".XLSX"
@@ -327,6 +328,7 @@ Partial Public Class __Core
             fLog.NuevaLinea(nEnviados & " documentos enviados")
             If nFallidos > 0 Then fLog.NuevaLinea(nFallidos & " no puedieron ser enviados")
             fLog.ShowDialog()
+            fLog.Dispose()
             ' Returns True even when some batches failed. The per-batch outcome is reported only
             ' through the log dialog.
             Return True
