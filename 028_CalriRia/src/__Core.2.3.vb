@@ -140,7 +140,7 @@ Partial Public Class __Core
                                             Dim wPorcDescuento As Double = _DB.A_Double(row("DESCAB"))
                                             CuotaNeta = Format(Format(BaseNeta, FormatoM).A_Double * wPorcDescuento / 100, FormatoM).A_Double
                                         Else
-                                            MsgBox("DESCUENTO " & row(8).ToString & " No disponible")
+                                            If Not noDarMensajes Then MsgBox("DESCUENTO " & row(8).ToString & " No disponible")
                                         End If
                                         ' The base is taken out of the gross amount and is not
                                         ' rounded to FormatoM. For example, 126.20 at 21% VAT
