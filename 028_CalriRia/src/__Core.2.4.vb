@@ -5,7 +5,7 @@ Partial Public Class __Core
             Private _core As __Core
             Public Sub New(ByVal core_ As __Core)
                 MyBase.New(core_.Conexion, "Personal",
-                           NorsaNia.__Maestro.Crear_DD("PERSONAL", "P", "", "Cod_Pesonal", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 5),
+                           NorsaNia.__Maestro.Crear_DD("PERSONAL", "P", "", "Cod_Personal", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica", "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 5),
                            "Personal", 300,
                            NorsaNia.__Conexion.BasesDeDatos.bdSQl)
                 _core = core_
