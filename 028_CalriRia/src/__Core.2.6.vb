@@ -122,10 +122,15 @@ Partial Public Class __Core
                     'Codigo comun
                     If Me.DiasCadFresco = 0 Then Me.DiasCadFresco = Me._core.ParametroConfiguracion("CaducidadFrescoDias").A_Integer
                     ' Zero values are replaced by configured defaults in the stored fields only.
-                    ' The ByRef outputs of this call are already set, so they carry the defaults
-                    ' only on a later cache hit.
+                    ' The ByRef outputs of a family just found are set again below, so they
+                    ' carry the defaults as on a later cache hit.
                     If Me.MesesCadCong = 0 Then Me.MesesCadCong = Me._core.ParametroConfiguracion("CaducidadCongMeses").A_Integer
                     If Me.DiasConsumoPref = 0 Then Me.DiasConsumoPref = Me._core.ParametroConfiguracion("DiasConsumoPref").A_Integer
+                    If Familia <> "" AndAlso Familia = Me.Familia_Anterior_Caducidades Then
+                        RespDiasCadFresco = Me.DiasCadFresco
+                        RespMesesCadCong = Me.MesesCadCong
+                        RespDiasConsumoPref = Me.DiasConsumoPref
+                    End If
 
                     Return True
                 Catch ex As Exception
