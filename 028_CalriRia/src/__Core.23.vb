@@ -427,6 +427,8 @@ Partial Public Class __Core
                             Return Estados.Empezada
                         Case Estados.Finalizada.ToString.ToUpper
                             Return Estados.Finalizada
+                        Case Estados.Anulada.ToString.ToUpper
+                            Return Estados.Anulada
                         Case Else
                             Return Estados.Pendiente
                     End Select
@@ -518,9 +520,9 @@ Partial Public Class __Core
 
                         Dim nR As Integer
                         nR = _DB.EjecutarSql(Sql, False)
-                        ' The count is read as a Boolean, so weights are realigned only when at
-                        ' least one row was deleted.
-                        If nR Then
+                        ' Units and weights are realigned when at least one row was deleted, or
+                        ' whenever only empty details were targeted, since others may remain.
+                        If nR <> 0 OrElse soloEliminarLasVacias Then
                             AjustaUnidadesDetalle1(OrdenProd, Plantilla, Fase, Linea, Unidades, Peso_kg)
                         End If
 
