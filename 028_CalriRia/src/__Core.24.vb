@@ -147,7 +147,11 @@ Partial Public Class __Core
                         sqlSelect &= " WHERE OrdenProd=" & op.SQL_EntreComillas("'")
                         If Not String.IsNullOrWhiteSpace(ot) Then
                             sqlSelect &= " AND OrdenTrabajo=" & ot.SQL_EntreComillas("'")
+                        Else
+                            sqlSelect &= " AND OrdenTrabajo IS NOT NULL"
                         End If
+                        sqlSelect &= " AND Estado<>" & __OrdenProdPt.Estados.Finalizada.ToString.SQL_EntreComillas("'")
+                        sqlSelect &= " AND FechaGeneracionPalets IS NULL"
                         If Not String.IsNullOrWhiteSpace(lineaProduccion) Then
                             ' The alias is empty because this UPDATE works on the table without an
                             ' alias.
@@ -285,7 +289,8 @@ Partial Public Class __Core
                     ' through.
                     If torresSobrantes = 0 Then
                         MsgBox("El palet " & palet1.idPalet & " no tiene torres incompletas. Lo marco para producir")
-                        Return Me.CambiarEstadoPalet(palet1.idPalet, EstadosPalet.Pendiente)
+                        Me.CambiarEstadoPalet(palet1.idPalet, EstadosPalet.Pendiente)
+                        Return False
                     End If
                     'Quiero ver para complementar las que me faltan
                     Dim torresEntregan = palet1.articulo.cajasTorre - torresSobrantes
@@ -329,8 +334,8 @@ Partial Public Class __Core
                     If GenerarPareja(palet1.idPalet, torresEntregan, idNuevoPalet) Then
                         Return Me.EmparejarPalet(palet1.idPalet, idNuevoPalet, torresEntregan)
                     End If
-                    ' The pallet stays provisional here, so the pairing loop can pick it again on
-                    ' the next pass.
+                    ' The pallet stays provisional here; the pairing loop then moves it to
+                    ' Pendiente so it is not picked again.
                     Return False
                 End Function
                 Private Function CambiarEstadoPalet(idPalet As Integer, estado As EstadosPalet) As Boolean
@@ -351,8 +356,8 @@ Partial Public Class __Core
                     Dim contadorParejas = 0
                     Do
                         contador += 1
-                        ' Pallets that fail to pair stay provisional and would keep the loop
-                        ' running forever. This cap stops it after 5000 passes and reports
+                        ' A pallet whose state cannot be changed stays provisional and would keep
+                        ' the loop running forever. This cap stops it after 5000 passes and reports
                         ' failure.
                         If contador > 5000 Then
                             MsgBox("N< máximo de iteraciones emperejando palets.")
@@ -366,6 +371,8 @@ Partial Public Class __Core
                         Dim datos = DimeUnPaletProvisional(idGeneracion)
                         If Me.BuscarPaletComplementario(datos) Then
                             contadorParejas += 1
+                        Else
+                            Me.CambiarEstadoPalet(datos.idPalet, EstadosPalet.Pendiente)
                         End If
 
                     Loop
