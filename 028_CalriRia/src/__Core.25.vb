@@ -54,9 +54,9 @@ Partial Public Class __Core
 
                         'Intentamos completar al menos uno si alguno va incompleto
                         Dim cajasVacias As Integer = 0
-                        ' This filter has fewer columns than the GROUP BY (no FechaProd,
-                        ' NombreArticulo or CajasTorre), so it can match rows from more than one
-                        ' group. It also requires Provisional and no FechaAnulacion, so pallets
+                        ' This filter has the GROUP BY columns except NombreArticulo, so it
+                        ' matches the rows of this group. It also requires Provisional and no
+                        ' FechaAnulacion, so pallets
                         ' already annulled or set to Pendiente drop out of later queries.
                         Dim condi As String = "IdGeneracion=" & idGeneracion
                         condi &= " AND CodArticulo=" & codArticulo.SQL_EntreComillas("'")
@@ -67,6 +67,8 @@ Partial Public Class __Core
                         condi &= " AND LineaProduccion=" & lineaProd.SQL_EntreComillas("'")
                         condi &= " AND Estado=" & StrExtensiones.Extensiones.SQL_EntreComillas(EstadosPalet.Provisional.ToString, "'")
                         If fechaED <> Nothing Then condi &= " AND FechaEntrega=" & _DB.SQL.A_Fecha(fechaED, False) Else condi &= " AND FechaEntrega IS NULL"
+                        If fechaPD <> Nothing Then condi &= " AND FechaProd=" & _DB.SQL.A_Fecha(fechaPD) Else condi &= " AND FechaProd IS NULL"
+                        If IsDBNull(dr("CajasTorre")) Then condi &= " AND CajasTorre IS NULL" Else condi &= " AND CajasTorre=" & cajasTorre
                         condi &= " AND FechaAnulacion IS NULL"
 
                         ' CajasTorre must be nonzero. "/" is floating-point here, and Ceiling
@@ -155,14 +157,16 @@ Partial Public Class __Core
                                     dpPicos.observaciones = obsPicos
                                 End If
 
-                                ' The source pallets are annulled before the merged pallet is
+                                ' The source pallets are annulled after the merged pallet is
                                 ' written.
-                                sql = "UPDATE " & Tabla & " SET FechaAnulacion=GETDATE() WHERE " & condi
-                                Dim afectados As Integer = _DB.EjecutarSql(sql, False)
+                                sql = "SELECT COUNT(*) FROM " & Tabla & " WHERE " & condi
+                                Dim afectados As Integer = _DB.DimeValorCampo(sql).A_Integer
                                 dpPicos.estado = EstadosPalet.Pendiente
                                 If afectados > 0 OrElse nPicos > 0 Then
                                     If GenerarPaletsProvisionales(dpPicos, ProcedimientoGeneracionPalets.GenerarPicos, minimoNumTorresPalet, minimoNumCajasPalet) <> 0 Then
                                         If afectados > 0 Then
+                                            sql = "UPDATE " & Tabla & " SET FechaAnulacion=GETDATE() WHERE " & condi
+                                            _DB.EjecutarSql(sql, False)
                                             ' This runs only if at least one pallet was written.
                                             ' It removes every row of this generation that has
                                             ' FechaAnulacion set, including pallets emptied by
