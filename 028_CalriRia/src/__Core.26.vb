@@ -454,15 +454,17 @@ Partial Public Class __Core
                     Dim linea As String = dr("LineaProduccion").ToString
                     Dim lote2 As String = ""
                     ' With a lot number, the packaging date comes from the argument or else
-                    ' from the lot. If the lot gives no date, the prompt repeats until
-                    ' StrInputBox returns True, and the result then goes through CDate.
+                    ' from the lot. If the lot gives no date, the prompt repeats until a
+                    ' valid date is entered, and the result then goes through CDate.
+                    ' Cancelling the prompt returns False.
                     If lote <> 0 Then
                         lote2 = lote.ToString
                         If fechaEnvasado = Nothing Then
                             Dim s1 = _core.SGI.DimeFechaEnvasadoBiz(lote2)
                             If Not IsDate(s1) Then
-                                Do Until StrInputBox("Fecha de envasado", s1)
-                                Loop
+                                Do
+                                    If Not StrInputBox("Fecha de envasado", s1) Then Return False
+                                Loop Until IsDate(s1)
                             End If
                             fechaEnvasado = CDate(s1)
                         End If
