@@ -118,7 +118,8 @@ Partial Public Class __Core
                         ' The retry drops tipoCaja, but the box has already been registered with
                         ' it.
                         If Not Existe(idCaja, True) Then
-                            AltaCaja(idCaja, tipoCaja, idTorre, idElemento, destinoFinal)
+                            If Not AltaCaja(idCaja, tipoCaja, idTorre, idElemento, destinoFinal) Then Return False
+                            If idElemento <> "" Then Return Actualizar(idCaja, {"IdElemento", "FechaAsignacion", "IdTorre", "PosTorre", "CajasTorre", "DestinoFinal"}, {idElemento, Now(), idTorre, PosTorre, cajasTorre, destinoFinal})
                             'seguimos
                             Return AsignarElemento(idCaja, idElemento, idTorre, PosTorre, cajasTorre, destinoFinal)
                         Else
@@ -164,8 +165,8 @@ Partial Public Class __Core
                                 ' Turns yyMMdd into dd/MM/20yy, so the century is always 20.
                                 Return Right(Origen_yyMMdd, 2) & "/" & Mid(Origen_yyMMdd, 3, 2) & "/" & "20" & Left(Origen_yyMMdd, 2)
                             Case Else
-                                ' Any length other than 6 returns a double-quote character.
-                                Return ChrW(34)
+                                ' Any length other than 6 returns an empty string.
+                                Return ""
                         End Select
                     Catch ex As Exception
                         SW.Util.MostrarError(ex)
