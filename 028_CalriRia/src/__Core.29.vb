@@ -32,13 +32,15 @@ Partial Public Class __Core
                             ' A split of 10 Ud among 3 operators gives a repeating decimal, so the
                             ' stored shares may not add back to exactly 10.
                             Dim uba As Integer = Operarios.GetUpperBound(0) + 1
+                            Dim ok As Boolean = True
                             For n As Integer = 0 To uba - 1
                                 ' OperariosPerfiles is indexed in parallel with Operarios and must
                                 ' have at least as many entries. A shorter array throws part-way
                                 ' through, after some rows are already written, and the method
                                 ' returns False.
-                                Registrar(Operarios(n), OperariosPerfiles(n), Proceso, IdElemento, CodArticulo, Ud / uba, PesoKg / uba)
+                                If Not Registrar(Operarios(n), OperariosPerfiles(n), Proceso, IdElemento, CodArticulo, Ud / uba, PesoKg / uba) Then ok = False
                             Next
+                            Return ok
                         End If
                         Return True
                     Catch ex As Exception
