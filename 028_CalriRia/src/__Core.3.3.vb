@@ -15,30 +15,31 @@ Partial Public Class __Core
             ''' </summary>
             Public Function WinPantallaSeleccionarLoteET(ByRef Lote As Long, ByRef Lote2 As String, ByRef PaisOrigen As String, ByRef Operario As String, ByVal VerOperario As Boolean, ByVal VerOrigen As Boolean, ByRef Serie As String, ByRef ClientePrevisto As String, ByRef Marcas As String) As Boolean
                 Try
-                    Dim Dlg As New FrmSeleccionarLote(_core)
-                    Dlg.z_Lote = Lote
-                    Dlg.z_Lote2 = Lote2
-                    Dlg.z_PaisOrigen = PaisOrigen
-                    Dlg.z_Operario = Operario
-                    Dlg.z_VerOperario = VerOperario
-                    Dlg.z_VerOrigen = VerOrigen
-                    Dlg.z_Serie = Serie
+                    Using Dlg As New FrmSeleccionarLote(_core)
+                        Dlg.z_Lote = Lote
+                        Dlg.z_Lote2 = Lote2
+                        Dlg.z_PaisOrigen = PaisOrigen
+                        Dlg.z_Operario = Operario
+                        Dlg.z_VerOperario = VerOperario
+                        Dlg.z_VerOrigen = VerOrigen
+                        Dlg.z_Serie = Serie
 
-                    Dlg.z_Marca = Marcas
-                    Dlg.z_Cliente = ClientePrevisto
+                        Dlg.z_Marca = Marcas
+                        Dlg.z_Cliente = ClientePrevisto
 
-                    If Dlg.ShowDialog = DialogResult.OK Then
-                        Lote = Dlg.z_Lote
-                        Lote2 = Dlg.z_Lote2
-                        PaisOrigen = Dlg.z_PaisOrigen
-                        Operario = Dlg.z_Operario
-                        Serie = Dlg.z_Serie
-                        ClientePrevisto = Dlg.z_Cliente
-                        Marcas = Dlg.z_Marca
-                        Return True
-                    Else
-                        Return False
-                    End If
+                        If Dlg.ShowDialog = DialogResult.OK Then
+                            Lote = Dlg.z_Lote
+                            Lote2 = Dlg.z_Lote2
+                            PaisOrigen = Dlg.z_PaisOrigen
+                            Operario = Dlg.z_Operario
+                            Serie = Dlg.z_Serie
+                            ClientePrevisto = Dlg.z_Cliente
+                            Marcas = Dlg.z_Marca
+                            Return True
+                        Else
+                            Return False
+                        End If
+                    End Using
                 Catch ex As Exception
                     SW.Util.MostrarError(ex)
                     Return False
@@ -130,7 +131,12 @@ Partial Public Class __Core
                     Dim dr As DataRow = _core.Empresa.ProduccionElementos.DataRow(idPadre)
                     If dr Is Nothing Then Return 0
                     Dim FechaMovPadre As Date
-                    If IsDate(dr("FECHA_ENTRADA")) Then FechaMovPadre = dr("FECHA_ENTRADA") Else MsgBox("LA PIEZA NO ESTÁ TRANSFORMADA" & vbCrLf & idPadre)
+                    If IsDate(dr("FECHA_ENTRADA")) Then
+                        FechaMovPadre = dr("FECHA_ENTRADA")
+                    Else
+                        MsgBox("LA PIEZA NO ESTÁ TRANSFORMADA" & vbCrLf & idPadre)
+                        Return 0
+                    End If
                     Dim Madre As String = ""
                     ' Stays "" without a slaughter date, which FallaNatur treats as a failure for
                     ' NATUR.
