@@ -165,7 +165,7 @@ Partial Public Class __Core
                         If CondicionAdicional.Substring(0, 4).ToUpper <> "AND " Then
                             RespCondicion = RespCondicion & " AND "
                         End If
-                        RespCondicion = RespCondicion & CondicionAdicional
+                        RespCondicion = RespCondicion & " " & CondicionAdicional
                     End If
                     ' SoloCompras and SoloVentas are ignored when the list is limited to the
                     ' customer's articles.
