@@ -456,8 +456,8 @@ Partial Public Class __Core
                             ' After each delete, balances are recomputed from the latest
                             ' remaining movement on or before the deleted date for the same
                             ' warehouse and article. Fecha DESC, Id DESC picks the last one
-                            ' entered on that day. If none remains, ActualizarSaldos is not
-                            ' called.
+                            ' entered on that day. If none remains, balances are recomputed
+                            ' from the deleted date.
                             q = "SELECT Fecha FROM AL_Movim WHERE Almacen=" & _core.dbE.SQL.PonComillas(Almacen)
                             q += " AND CodArticulo=" & _core.dbE.SQL.PonComillas(CodArticulo)
                             q += " AND Fecha<=" & _core.dbE.SQL.A_Fecha(Fecha)
@@ -468,6 +468,8 @@ Partial Public Class __Core
                             If Not Fila Is Nothing Then
                                 FFecha = CDate(Fila("Fecha"))
                                 ActualizarSaldos(Almacen, CodArticulo, FFecha)
+                            Else
+                                ActualizarSaldos(Almacen, CodArticulo, Fecha)
                             End If
                         End If
                     Next
