@@ -294,7 +294,7 @@ Partial Public Class __Core
                 sSql &= ",COALESCE(AC.TipoPalet,A.TIPO_PALET," & tipoPaletDefecto.SQL_EntreComillas & ") TipoPalet"
                 sSql &= ",TPL.TARA TaraPalet"
                 sSql &= ",A.CYE_GenerarLotes"
-                sSql &= ",COALESCE(NULLIF(TCJ.NumCajasTorre,0),A.TARA) CajasTorre"
+                sSql &= ",COALESCE(TCJ.NumCajasTorre,0) CajasTorre"
                 sSql &= " FROM ARTICULOS A"
                 sSql &= " LEFT JOIN TB_DESCRIP_ARTICULOS2 AC ON" &
                     " AC.COD_TERCERO=" & cliente.SQL_EntreComillas &
