@@ -212,7 +212,7 @@ Partial Public Class __Core
                     Dim codArticulo As String
                     Dim TipoPr As Integer
                     Dim cantBase As Double
-                    vCampos = ValorCampos(Id, sCampos, False)
+                    vCampos = _DB.DimeValorCampos("SELECT " & sCampos & " FROM " & tablaDatos & " WHERE ID=" & _DB.SQL.PonComillas(Id))
                     If vCampos Is Nothing Then
                         ' Nothing converts to False in this Boolean function.
                         MsgBox("No encontrado " + Id) : Return Nothing
@@ -366,9 +366,13 @@ Partial Public Class __Core
                     ' around the call.
                     If tablaDatos <> _core.Empresa.ProduccionElementos.Tabla Then _core.Empresa.ProduccionElementos.TablaBorrado = tablaDatos
                     _core.Empresa.ProduccionElementos.GuardarElementosBorrados = False
-                    Dim Rdo As Boolean = _core.Empresa.ProduccionElementos.Borrar(Id)
-                    _core.Empresa.ProduccionElementos.GuardarElementosBorrados = True
-                    _core.Empresa.ProduccionElementos.TablaBorrado = ""
+                    Dim Rdo As Boolean
+                    Try
+                        Rdo = _core.Empresa.ProduccionElementos.Borrar(Id)
+                    Finally
+                        _core.Empresa.ProduccionElementos.GuardarElementosBorrados = True
+                        _core.Empresa.ProduccionElementos.TablaBorrado = ""
+                    End Try
                     If ActualizarAlbC Then
                         If pedidoCompra <> "" And lineaPedido > 0 Then
                             Dim estado As String = _core.Empresa.Docs.AlbC.DimeEstado(pedidoCompra)
