@@ -224,10 +224,9 @@ Partial Public Class __Core
 
                             If _core.dbE.EjecutarSql(Sql) Then
                                 Dim res() As Object = Me.ValorCampos(id, "NUM_BULTOS,PESO_BRUTO,TARA")
-                                If Not res Is Nothing Then
+                                If Not res Is Nothing AndAlso Not IsDBNull(res(0)) AndAlso Not IsDBNull(res(1)) AndAlso Not IsDBNull(res(2)) Then
                                     ' Net weight is PESO_BRUTO minus TARA, e.g. 12.5 - 0.5 = 12.0.
-                                    ' A null in these fields throws here, and the function returns
-                                    ' False even though the update was already committed.
+                                    ' Registration is skipped when any of these fields is null.
                                     _core.Empresa.Produccion.Productividad.Registrar(__Empresa.__Produccion.ProcesosBasicos.EntradaTransf, id, codArticuloMP, CDec(res(0)), CDec(res(1)) - CDec(res(2)))
                                 End If
 
