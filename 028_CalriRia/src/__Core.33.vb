@@ -229,7 +229,10 @@ Partial Public Class __Core
                             End If
                             ' Dates are only calculated and stored for single items. Groupings get
                             ' only the consistency check above.
-                            If Not esAgrupacion Then Me.CalcularFechas(drEAfter, esCongelado, tablaAlternativa)
+                            If Not esAgrupacion AndAlso Me.CalcularFechas(drEAfter, esCongelado, tablaAlternativa) Then
+                                Dim drFechas As DataRow = Me.DimeDatarow(id, "*", tablaAlternativa)
+                                If Not drFechas Is Nothing Then drEAfter = drFechas
+                            End If
                         End If
                     End If
                     formatoEti = Me._core.Utilidades.Etiquetado.ReemplazarVariablesFechas(formatoEti, drEAfter, "FECHA_CAD", "FCADUCIDAD", False)
@@ -372,8 +375,8 @@ Partial Public Class __Core
                     ' is not a date, CDate throws and the method returns False through the Catch
                     ' block.
                     If IsDate(dr("FECHA_PROD")) Then fechaProd = Format(CDate(dr("FECHA_PROD")), "d")
-                    Dim fechaOrigen As DateTime = CDate(dr("FechaOrigen"))
-                    If fechaProd = "" Then fechaProd = Format(fechaOrigen, "d")
+                    Dim fechaOrigen As DateTime
+                    If fechaProd = "" Then fechaOrigen = CDate(dr("FechaOrigen")) : fechaProd = Format(fechaOrigen, "d")
 
                     'ElemProc no calculo mas
                     If tablaDatos.ToUpper = "ELEMPROC" Then Return True
