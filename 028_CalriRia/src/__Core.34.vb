@@ -167,7 +167,7 @@ Partial Public Class __Core
 
             Public Function ActualizarMarca(ByVal Id As String, ByVal Marca As String) As Boolean
                 Dim RespError As String = ""
-                Return Actualizar(Id, {"MARCA"}, {_DB.SQL.PonComillas(Marca)}, , RespError)
+                Return Actualizar(Id, {"MARCA"}, {Marca}, , RespError)
             End Function
 
             ''' <summary>
