@@ -72,7 +72,7 @@ Partial Public Class __Core
             Public Function DimeDatosTrazabilidad(ByVal id As String) As __Core.DatosTrazabilidad
                 Dim dr As DataRow
                 dr = DataRow(id)
-                If id Is Nothing Then
+                If dr Is Nothing Then
                     Return Nothing
                 End If
                 Dim ret As New __Core.DatosTrazabilidad
@@ -418,9 +418,9 @@ Partial Public Class __Core
                         SQL = SQL & ",NetoDestino=NULLIF(PESO_BRUTO,0)-TARA"
                         ' Tipo_pr picks the unit. With 0, Cantidad is the net weight (520-45 =
                         ' 475). With 1, it is Num_bultos, for example 12.
-                        SQL = SQL & ",Cantidad=(1-Tipo_pr)*(nullif(PESO_BRUTO,0)-TARA)+Tipo_pr*Num_bultos"
-                        SQL = SQL & ",CantidadOrigen=(1-Tipo_pr)*(nullif(PESO_BRUTO,0)-TARA)+Tipo_pr*Num_bultos"
-                        SQL = SQL & ",CantidadDestino=(1-Tipo_pr)*(nullif(PESO_BRUTO,0)-TARA)+Tipo_pr*Num_bultos"
+                        SQL = SQL & ",Cantidad=CASE WHEN Tipo_pr=1 THEN Num_bultos ELSE (1-Tipo_pr)*(nullif(PESO_BRUTO,0)-TARA)+Tipo_pr*Num_bultos END"
+                        SQL = SQL & ",CantidadOrigen=CASE WHEN Tipo_pr=1 THEN Num_bultos ELSE (1-Tipo_pr)*(nullif(PESO_BRUTO,0)-TARA)+Tipo_pr*Num_bultos END"
+                        SQL = SQL & ",CantidadDestino=CASE WHEN Tipo_pr=1 THEN Num_bultos ELSE (1-Tipo_pr)*(nullif(PESO_BRUTO,0)-TARA)+Tipo_pr*Num_bultos END"
                         SQL = SQL & " WHERE " & idSQL
                         _DB.EjecutarSql(SQL, False)
 
