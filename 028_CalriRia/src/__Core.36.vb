@@ -270,7 +270,10 @@ Partial Public Class __Core
                                 If itMax > 10 Then SW.Util.DarMensaje("It CONTADOR " & itMax)
                                 ' Gives up after the 16th attempt. Messages are shown from the
                                 ' 11th attempt on.
-                                If itMax > 15 Then Exit Do
+                                If itMax > 15 Then
+                                    Numero = 0
+                                    Exit Do
+                                End If
                             End If
                         Else
                             If NoDarMensajes = False Then
@@ -330,6 +333,10 @@ Partial Public Class __Core
                             Dim valores() As Object = _core.dbE.DimeValorCampos(Sql)
                             If valores IsNot Nothing Then
                                 Dim SQL_ As String = DimeSiguienteCodAlmacen(valores(0).ToString)
+                                If SQL_ = "" Then
+                                    _core.dbE.EjecutarSql("UPDATE TB_CONTADOR_ALFA SET BLOQUEO=NULL WHERE BLOQUEO='" & _core.Puesto & "' AND " & Cpend, False)
+                                    Return ""
+                                End If
                                 ' Clears the lock and stores the new code in one statement. The
                                 ' BLOQUEO=Puesto condition limits it to the lock this workstation
                                 ' took.
