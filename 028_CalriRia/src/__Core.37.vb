@@ -253,6 +253,7 @@ Partial Public Class __Core
                             ArrPalets(Contador) = _core.Empresa.ProduccionAgrupaciones.DimeNuevoSSCC(False)
                             If ArrPalets(Contador) = "" Then
                                 MsgBox("Error generando número de palet")
+                                Return Nothing
                             End If
                         Next
 
@@ -372,7 +373,7 @@ Partial Public Class __Core
                 ' Only codes starting with "00" and longer than 8 characters are considered. At
                 ' length 9 any content passes; otherwise the six characters starting at index 3
                 ' must match.
-                If id.Substring(0, 2) = "00" AndAlso id.Length > 8 AndAlso (id.Substring(3, 6) = "843602" OrElse id.Length = 9) Then
+                If id.Length > 8 AndAlso id.Substring(0, 2) = "00" AndAlso (id.Substring(3, 6) = "843602" OrElse id.Length = 9) Then
                     'ES UN SSCC DE MELVAVEL
                     If _core.Sistema.Empresa.EsMELVAVEL Then
                         Dim Palet As String = _core.SGI.LeerPalet(id, "", Date.MinValue)
@@ -621,8 +622,8 @@ Partial Public Class __Core
                     Case 0
 
                     Case 1
-                        respNumeroRegistros = CType(_core.dbE, SL.__DB).A_Integer(dtNumeroValor(0)(0))
-                        respValor = dtNumeroValor(0)(1)
+                        respNumeroRegistros = CType(_core.dbE, SL.__DB).A_Integer(dtNumeroValor.Rows(0)(0))
+                        respValor = dtNumeroValor.Rows(0)(1)
                         Return True
                     Case Else
 
