@@ -200,11 +200,9 @@ Partial Public Class __Core
                             End If
 
                             ' The first value becomes the group value. A later row with a
-                            ' different value turns lot, lot 2, article and name into "--". For
-                            ' expiry, only this row's FechaCad becomes "--", and grupFcad keeps
-                            ' the first date.
+                            ' different value turns expiry, lot, lot 2, article and name into "--".
                             If grupFcad = "" Then grupFcad = FechaCad
-                            If grupFcad <> FechaCad Then FechaCad = "--"
+                            If grupFcad <> FechaCad Then grupFcad = "--"
 
                             If grupLote = "" Then grupLote = lote
                             If grupLote <> lote Then grupLote = "--"
@@ -279,7 +277,7 @@ Partial Public Class __Core
                     ' The label copy count is only read when the data came from TablaPT.
                     ' Otherwise, or when no record has Cont_ET>0, 0 is passed to the printer.
                     If InStr(txtRE, "{CONT_ET}") > 0 And origenDeDatos = _core.Empresa.TablaPT Then
-                        t_sql = "SELECT Cont_ET FROM " & _core.Empresa.TablaPT & " WHERE COD_PALET=" & codPalet.SQL_EntreComillas("'") & " AND Cont_ET>0"
+                        t_sql = "SELECT Cont_ET FROM " & _core.Empresa.TablaPT & cadparam & " AND Cont_ET>0"
                         dr_t = _core.dbE.DimeValorCampos(t_sql)
                         If Not dr_t Is Nothing Then
                             ContET = _core.dbE.A_Integer(dr_t(0))
@@ -367,7 +365,7 @@ Partial Public Class __Core
 
 
                     Dim nombrecampo = "COD_PALET"
-                    If esCaja Then nombrecampo = "CodCaja"
+                    If esCaja Then nombrecampo = If(origenDeDatos = _core.Empresa.TablaPT, "COD_CAJA", "CodCaja")
 
                     Dim tfp As String
                     ' Any one element of the box or pallet supplies the remaining element-level
