@@ -23,7 +23,7 @@ Partial Public Class __Core
                         Dim precioNeto As Decimal
 
                         ' precioNeto is declared outside the loop. When the divisor below is zero,
-                        ' it keeps the previous row's price, or 0 on the first row.
+                        ' it is 0 for that row.
                         For Each DR As DataRow In DT.Rows
                             almacen = DR("Almacen").ToString
                             fecha = DR("Fecha")
@@ -36,6 +36,7 @@ Partial Public Class __Core
                             ' otherwise it is per kg. Other types take Precio as it stands.
                             If tipoMov = __Core.__Empresa.__Almacen.__PorSaldos.TiposMov.IN Then
                                 importe = _core.dbE.A_Decimal(DR("Importe"))
+                                precioNeto = 0
                                 Dim tipoPrecio As Integer = _core.dbE.A_Integer(_core.Empresa.Articulos.ValorCampo(codArticulo, "TIPO_PRECIO"))
                                 If tipoPrecio = 1 Then
                                     If unidades <> 0 Then
@@ -256,8 +257,8 @@ Partial Public Class __Core
                                 End If
 
                                 ' Only rows whose stored balance differs are rewritten. Running it
-                                ' again on consistent data issues no updates. The result of each
-                                ' UPDATE is not checked, and the function always returns True.
+                                ' again on consistent data issues no updates. A failed UPDATE stops
+                                ' the replay and the function returns False.
                                 If saldoUnidadesMov <> saldoUnidades Or saldoKgMov <> saldoKg Or saldoImporteMov <> saldoImporte Then
                                     Dim ID As Integer = _core.dbE.A_Integer(DR("Id"))
                                     Sql = "UPDATE AL_Movim SET"
@@ -265,11 +266,13 @@ Partial Public Class __Core
                                     Sql &= ",SaldoKg=" & _core.dbE.SQL.A_Numero(saldoKg)
                                     Sql &= ",SaldoImporte=" & _core.dbE.SQL.A_Numero(saldoImporte)
                                     Sql &= " WHERE Id=" & ID.ToString
-                                    _core.dbE.EjecutarSql(Sql)
+                                    If _core.dbE.EjecutarSql(Sql) = 0 Then Return False
                                 End If
 
                             Next
                         End If
+                    Else
+                        Return False
                     End If
                     Return True
                 End Function
@@ -380,9 +383,9 @@ Partial Public Class __Core
                                         For Each drlin As DataRow In DT.Rows
                                             ' Each line moves KG_REAL kg and UD_REAL pieces with
                                             ' tara 0. The customer code is the destination. The
-                                            ' result per line is not checked, so this still
-                                            ' returns True if a line fails.
-                                            ComprobarMovAlmacenSaldos(Tipo, drlin(0).ToString, 0, _core.dbE.A_Double(drlin(1)), CodTercero, _core.dbE.A_Integer(drlin(2)), "", CodPedido, tablaAlb, CodTercero)
+                                            ' first line that fails stops the loop and False
+                                            ' is returned.
+                                            If Not ComprobarMovAlmacenSaldos(Tipo, drlin(0).ToString, 0, _core.dbE.A_Double(drlin(1)), CodTercero, _core.dbE.A_Integer(drlin(2)), "", CodPedido, tablaAlb, CodTercero) Then Return False
                                         Next
                                     End If
                                 Case "V_EXPORTAR"
