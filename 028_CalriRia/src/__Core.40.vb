@@ -98,7 +98,7 @@ Partial Public Class __Core
           If _core.Permisos.TienePermisos(_core.Conexion.Identificacion.Perfil, "ACCESO_TERCEROS") Then
             Dim Clave As String = "TERCEROS_EDITAR"
             If _core.Permisos.TienePermisos(_core.Conexion.Identificacion.Perfil, Clave, True) Then
-              Return MyBase.WinPantallaEditar(codTercero)
+              Return MyBase.WinPantallaEditar(codTercero, filtro)
             Else
               Throw New Exception("Sin permisos de editar tercero")
             End If
@@ -154,9 +154,13 @@ Partial Public Class __Core
             If CampoBuscarTerceros <> "" Then strSQL &= CampoBuscarTerceros & ","
             strSQL &= "T.DIRECCION,T.POBLACION"
             strSQL &= " FROM V_TERCEROS_TIPO," & _core.Empresa.TablaTerceros & " T"
-            ' In this branch the state conditions are appended only when a name or type condition
-            ' exists.
-            If Trim(CondicionFiltro) <> "" Then strSQL &= " WHERE " & CondicionFiltro & " " & CondicionEstado1
+            ' In this branch the state conditions follow the name or type condition when one
+            ' exists, and stand alone otherwise.
+            If Trim(CondicionFiltro) <> "" Then
+              strSQL &= " WHERE " & CondicionFiltro & " " & CondicionEstado1
+            ElseIf Not CondicionEstado1 = "" Then
+              strSQL &= (" WHERE " & CondicionEstado1).Replace(" WHERE  AND ", " WHERE ")
+            End If
 
             '-Une los datos de los Centros con los de terceros...
             If _core.ParametroConfiguracion("UnirDatosTerceroYCentro").A_Integer Then
