@@ -111,7 +111,7 @@ Partial Public Class __Core
                         _LTerceroNombre = LTerceroNombre
                         AddHandler BTercero.Click, AddressOf BTercero_Click
                         If LTerceroNombre IsNot Nothing Then
-                            AddHandler LTerceroNombre.Click, AddressOf LTerceroNombre_DoubleClick
+                            AddHandler LTerceroNombre.DoubleClick, AddressOf LTerceroNombre_DoubleClick
                             LTerceroNombre.Cursor = Cursors.Hand
                         End If
                         AddHandler TTercero.Leave, AddressOf TTercero_Leave
