@@ -21,6 +21,7 @@ Partial Public Class __Core
                     CtaPagosCtaCliente = ""
                     CtaIrpf = ""
                     CtaIrpfAlquiler = ""
+                    PrefijoCont = ""
                     ' The order of these fields fixes the indexes read below, from 0 for
                     ' CUENTA_CLIENTE to 10 for PREFIJO_CONT. Adding or moving a field means
                     ' renumbering them.
@@ -144,7 +145,8 @@ Partial Public Class __Core
 
                     ' The location code is drawn as a title at 12,0 in a larger font above the
                     ' positions.
-                    Dim objeto As New XF_Lienzo.__Objeto(ubicacion, 12, 0, New Font("Courier New", 25), Brushes.Black)
+                    Dim fontTitulo As New Font("Courier New", 25)
+                    Dim objeto As New XF_Lienzo.__Objeto(ubicacion, 12, 0, fontTitulo, Brushes.Black)
                     f.NuevoObjeto(objeto)
 
                     For Each dr As DataRow In dt.Rows
@@ -194,6 +196,9 @@ Partial Public Class __Core
                     Next dr
 
                     f.ShowDialog()
+                    f.Dispose()
+                    font.Dispose()
+                    fontTitulo.Dispose()
 
                     Return True
                 Catch ex As Exception
@@ -292,6 +297,8 @@ Partial Public Class __Core
 
             End Sub
 
+            Private ReadOnly _udmEnCurso As New System.Collections.Generic.HashSet(Of String)
+
             Public Function DimeCantidad(ByVal udIni As String, ByVal udFin As String, codArticulo As String, cantidadIni As Decimal) As Decimal
                 ' The key follows the UdIni,UdFin,CodArticulo order declared as the key in the
                 ' constructor.
@@ -355,20 +362,25 @@ Partial Public Class __Core
                             End If
                         Next dr
                         ' Si no las ha encontarado buscar conversiones que interfieran
-                        For Each dr As DataRow In dt.Rows
-                            factor = A_Decimal_O(dr.Item("Factor"))
-                            If A_Texto_O(dr.Item("UdIni"), "") = UdmFrom Then
-                                Dim UdmFrom_Cambio As String = A_Texto_O(dr.Item("UdFin"), "")
-                                Dim QtyFrom_Cambio As Decimal = QtyFrom * factor
-                                Dim qty As Decimal
-                                ' The same dt is passed down so the recursion never re-reads the
-                                ' table.
-                                If Convertir(CodArticulo, UdmFrom_Cambio, QtyFrom_Cambio, UdmTo, qty, dt) Then
-                                    QtyTo = qty
-                                    Return True
+                        If Not _udmEnCurso.Add(UdmFrom) Then Return False
+                        Try
+                            For Each dr As DataRow In dt.Rows
+                                factor = A_Decimal_O(dr.Item("Factor"))
+                                If A_Texto_O(dr.Item("UdIni"), "") = UdmFrom Then
+                                    Dim UdmFrom_Cambio As String = A_Texto_O(dr.Item("UdFin"), "")
+                                    Dim QtyFrom_Cambio As Decimal = QtyFrom * factor
+                                    Dim qty As Decimal
+                                    ' The same dt is passed down so the recursion never re-reads the
+                                    ' table.
+                                    If Convertir(CodArticulo, UdmFrom_Cambio, QtyFrom_Cambio, UdmTo, qty, dt) Then
+                                        QtyTo = qty
+                                        Return True
+                                    End If
                                 End If
-                            End If
-                        Next dr
+                            Next dr
+                        Finally
+                            _udmEnCurso.Remove(UdmFrom)
+                        End Try
                     End If
                     Return False
                 Catch ex As Exception
