@@ -155,6 +155,7 @@ Partial Public Class __Core
                                             b1.Visible = True
                                             b1.Enabled = True
                                             b1.Tag = sl
+                                            RemoveHandler b1.Click, AddressOf bPais_Click
                                             AddHandler b1.Click, AddressOf bPais_Click
                                         Case 1
 
@@ -162,6 +163,7 @@ Partial Public Class __Core
                                             b2.Visible = True
                                             b2.Enabled = True
                                             b2.Tag = sl
+                                            RemoveHandler b2.Click, AddressOf bPais_Click
                                             AddHandler b2.Click, AddressOf bPais_Click
                                         Case 2
 
@@ -169,6 +171,7 @@ Partial Public Class __Core
                                             b3.Visible = True
                                             b3.Enabled = True
                                             b3.Tag = sl
+                                            RemoveHandler b3.Click, AddressOf bPais_Click
                                             AddHandler b3.Click, AddressOf bPais_Click
                                     End Select
 
