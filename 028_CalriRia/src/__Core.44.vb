@@ -56,6 +56,7 @@ Partial Public Class __Core
                             MsgBox("Error al iniciar base de datos de riesgo " & BaseDeDatosDeRiesgos)
                             Return False
                         End If
+                        CNX.Conexion.Dispose()
                     End If
 
                     'Obtenemos datos del riesgo del cliente
