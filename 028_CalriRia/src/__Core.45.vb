@@ -535,7 +535,7 @@ Partial Public Class __Core
 					If codArticulo <> "" Then
 						' Codes starting with "2" are looked up by their first 7 characters in
 						' ETI_EAN_PRE_IMPORTE.
-						If codArticulo.Substring(0, 1) = "2" Then
+						If codArticulo.Length >= 7 AndAlso codArticulo.Substring(0, 1) = "2" Then
 							sql = "SELECT COD_ARTICULO FROM ARTICULOS WHERE ETI_EAN_PRE_IMPORTE=" & codArticulo.Substring(0, 7).SQL_EntreComillas("'")
 							ok = _core.dbE.DimeValorCampos(sql)
 							If Not ok Is Nothing Then Return ok(0).ToString
@@ -543,7 +543,7 @@ Partial Public Class __Core
 					End If
 
 					If codArticulo <> "" Then
-						If codArticulo.Substring(0, 2) = "23" AndAlso _core.Sistema.Empresa.EsMELVAVEL Then
+						If codArticulo.Length >= 7 AndAlso codArticulo.Substring(0, 2) = "23" AndAlso _core.Sistema.Empresa.EsMELVAVEL Then
 							' Eliminamos prefijo 23
 							' Eliminamos número de control
 							Return codArticulo.Substring(2).Substring(0, 5)
