@@ -34,9 +34,9 @@ Partial Public Class __Core
                     Dim cAux As String
                     Dim s As String
 
-                    ' At most nine rows come back, which keeps every result within the button form
-                    ' below.
-                    s = "SELECT TOP 9 S.COD_SUSTITUTIVO CodArticulo,A.Nombre"
+                    ' Up to nine rows are shown in the button form below; larger lists use the
+                    ' grid.
+                    s = "SELECT S.COD_SUSTITUTIVO CodArticulo,A.Nombre"
                     s = s & " FROM " & Tabla & " S"
                     s = s & " JOIN ARTICULOS A ON A.COD_ARTICULO=S.COD_SUSTITUTIVO"
                     If codArticulo <> "" Then
