@@ -518,7 +518,7 @@ Partial Public Class __Core
 			End Function
 			Private _TarifaCFecha As String
 			Private _TarifaVFecha As String
-			Private _empresaD As String
+			Private _empresaD As String, _empresaDV As String
 
 			''' <summary>
 			''' Devuelve la fecha de revalidación de la tarifa. Los dos campos pueden estar en T_Empresas
@@ -531,13 +531,13 @@ Partial Public Class __Core
 					Dim SSQL As String
 					Dim StrCampo As String
 					If EsCompra Then StrCampo = "TarifaCFecha" Else StrCampo = "TarifaVFecha"
-					If _empresaD = Empresa Then
+					If If(EsCompra, _empresaD, _empresaDV) = Empresa Then
 						If EsCompra Then Return _TarifaCFecha Else Return _TarifaVFecha
 					End If
 
 					SSQL = _core.Sistema.Empresa.DimeValorCampo(Empresa, StrCampo)
 					If SSQL = "" Then SSQL = _core.ParametroConfiguracion(StrCampo)
-					_empresaD = Empresa
+					If EsCompra Then _empresaD = Empresa Else _empresaDV = Empresa
 					If EsCompra Then _TarifaCFecha = SSQL Else _TarifaVFecha = SSQL
 					Return SSQL
 				Catch ex As Exception
@@ -637,7 +637,7 @@ Partial Public Class __Core
 					Dim Dias As Integer
 					' Math.Abs makes -30 and 30 give the same limit. Only 0, empty or unreadable
 					' values fall through to the fixed FechaMaxima field.
-					Dias = Math.Abs(DimeValorCampo("DiasFechaMaxima").A_Integer)
+					Dias = Math.Abs(DimeValorCampo(Empresa, "DiasFechaMaxima").A_Integer)
 					If Dias = 0 Then
 						Dim SSQL As String = DimeValorCampo(Empresa, "FechaMaxima")
 						If IsDate(SSQL) Then
@@ -675,7 +675,7 @@ Partial Public Class __Core
 					If _empresaMiFecha = Empresa Then Return _empresaMiFechaDT
 					Dim Mi_Du As Date
 					Dim Dias As Integer
-					Dias = Math.Abs(DimeValorCampo("DiasFechaMinima").A_Integer)
+					Dias = Math.Abs(DimeValorCampo(Empresa, "DiasFechaMinima").A_Integer)
 					If Dias = 0 Then
 						Dim SSQL As String = DimeValorCampo(Empresa, "FechaMinima")
 						If IsDate(SSQL) Then
