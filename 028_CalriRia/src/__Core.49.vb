@@ -369,8 +369,7 @@ Partial Public Class __Core
                 Dim coefH As Double = StrExtensiones.Extensiones.A_Double(_core.ParametroConfiguracion("PT_Coef_H"))
                 Dim coefF As Double = StrExtensiones.Extensiones.A_Double(_core.ParametroConfiguracion("PT_Coef_F"))
                 Dim frm As New DorraLor.FSeleccionBotones(pregunta, DT, coefW, coefH, coefF)
-                ' Only OK returns a selection, and any error is swallowed and returns "" without a
-                ' message.
+                ' Only OK returns a selection, and any error shows a message and returns "".
                 If frm.ShowDialog = DialogResult.OK Then
                     Dim lista As String = frm.z_SeleccionCodigo
                     If Not casillaTexto Is Nothing Then casillaTexto.Text = lista
@@ -380,6 +379,7 @@ Partial Public Class __Core
                     Return ""
                 End If
             Catch ex As Exception
+                Util.MostrarError(ex, "")
                 Return ""
             End Try
         End Function
@@ -419,8 +419,9 @@ Partial Public Class __Core
 
         Function W_Ko(Optional ByVal mensaje As String = "", Optional ByVal milisegundos As Integer = 0, Optional ByVal verIds As Boolean = False) As Boolean
             Try
-                Dim frm As New FrmOk(_core, mensaje, FrmOk.TiposPantallas.Ko, milisegundos, verIds)
-                frm.ShowDialog()
+                Using frm As New FrmOk(_core, mensaje, FrmOk.TiposPantallas.Ko, milisegundos, verIds)
+                    frm.ShowDialog()
+                End Using
                 Return True
             Catch ex As Exception
                 Util.MostrarError(ex, "")
