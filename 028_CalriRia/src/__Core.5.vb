@@ -78,7 +78,7 @@ Partial Public Class __Core
                     'No puede efectuar pedidos. 
                     Return False
                 Else
-                    If doc = "TODOS" OrElse doc.Substring(0, 1) = documento_PAF OrElse (doc = "F" And documento_PAF = "A") Then
+                    If doc = "TODOS" OrElse doc.Substring(0, 1) = documento_PAF OrElse (doc.Substring(0, 1) = "F" And documento_PAF = "A") Then
                         'Todos puede generar pedidos y albaranes
                         'Todos = Albaranes + Facturas
                         Return True
@@ -145,6 +145,7 @@ Partial Public Class __Core
                 End If
                 ' Column 0 is OriPrecio, the first field in the SELECT list.
                 oriPrecio = dr(0).ToString() : moneda = dr("Moneda").ToString
+                tarifa = dr("Tarifa").ToString
                 precioBruto = _DB.A_Decimal(dr("PrecioMon"))
                 pDto1 = _DB.A_Decimal(dr("pDto1")) : pDto2 = _DB.A_Decimal(dr("pDto2")) : pDto3 = _DB.A_Decimal(dr("pDto3"))
                 Return _core.Utilidades.DimePrecioNeto(precioBruto, pDto1, pDto2, pDto3)
@@ -373,7 +374,7 @@ Partial Public Class __Core
                 ' Returns False for a non-positive ID without touching the database.
                 If idContrato <= 0 Then Return False
                 sSql = "SELECT COUNT(Linea),SUM(ImporteEur) FROM ContratosLin"
-                sSql = sSql & " WHERE IdContrato=" & idContrato
+                sSql = sSql & " WHERE IdContrato=" & idContrato & " AND FechaAnulacion IS NULL"
                 val = _DB.DimeValorCampos(sSql)
                 If val Is Nothing Then Return False
                 Dim numLineas As Integer, importeTotal As Double
