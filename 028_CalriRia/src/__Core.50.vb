@@ -300,7 +300,7 @@ Partial Public Class __Core
                             ' "AB{FinEtiqueta}\nCD", Posicion is 3, the label is "AB" and the
                             ' rest is "CD".
                             Etiqueta = ChorroTexto.Substring(0, Posicion - 1)
-                            ChorroTexto = ChorroTexto.Substring(Posicion + 13)
+                            ChorroTexto = ChorroTexto.Substring(Math.Min(Posicion + 13, ChorroTexto.Length))
                         End If
 
                         If Etiqueta <> "" Then
