@@ -147,6 +147,7 @@ Partial Public Class __Core
                         FormatoEti = FormatoEti.Replace("{" & CampoFecha & "yyyy}", Format(ff, "yyyy"))
                     Else
                         FormatoEti = FormatoEti.Replace("{" & CampoFecha & "}", "")
+                        FormatoEti = FormatoEti.Replace("{" & CampoFecha & "J}", "")
                         FormatoEti = FormatoEti.Replace("{" & CampoFecha & "dd}", "")
                         FormatoEti = FormatoEti.Replace("{" & CampoFecha & "mm}", "")
                         FormatoEti = FormatoEti.Replace("{" & CampoFecha & "mmm}", "")
@@ -322,7 +323,7 @@ Partial Public Class __Core
 
                     'PREGUNTAS
                     FormatoEti = ReemplazaPreguntas(FormatoEti, "VAR")
-                    If NumeroEtiquetas <= 0 Then NumeroEtiquetas = 1
+                    If NumeroEtiquetas = 0 Then NumeroEtiquetas = 1
                     If NumeroEtiquetas < 0 Or InStr(FormatoEti, "{PREG_N_ETI}") <> 0 Then
                         NumeroEtiquetas = Math.Abs(NumeroEtiquetas)
                         Dim str As String = ""
