@@ -40,7 +40,7 @@ Partial Public Class __Core
                             tara = 0.0#
                             ' When "Taras" is empty the list defaults to values from 0 up to 2 in
                             ' steps of 0.1.
-                            Do While tara <= 2
+                            Do While Math.Round(tara, 1) <= 2
                                 DWTaras.Rows.Add(Format(tara, _formatoPeso))
                                 tara = tara + 0.1
                             Loop
@@ -166,6 +166,8 @@ Partial Public Class __Core
                                                 LBruto As Control, ByRef LPesoRecibido As Label, Optional LTara As Label = Nothing) As Boolean
                 Try
                     Dim rBascula As Boolean = False
+                    RemoveHandler TPesoBruto.KeyPress, AddressOf Casilla_KeyPress
+                    RemoveHandler CoTara.KeyPress, AddressOf Casilla_KeyPress
                     AddHandler TPesoBruto.KeyPress, AddressOf Casilla_KeyPress
                     AddHandler CoTara.KeyPress, AddressOf Casilla_KeyPress
 
@@ -283,7 +285,7 @@ Partial Public Class __Core
                     Else
                         Dim tara As Double
                         tara = 0.0#
-                        Do While tara <= 2
+                        Do While Math.Round(tara, 1) <= 2
                             ComboTaras.Items.Add(Format(tara, _core.FormatoPeso))
                             tara = tara + 0.1
                         Loop
@@ -504,7 +506,7 @@ Partial Public Class __Core
                     ' No row in the view means the lot is not blocked.
                     If DR Is Nothing Then Return False
 
-                    _core.Utilidades.W_Ko("LOTE " & lote & " BLOQUEADO" & SW.Parametro.PonSaltoLinea & "Técnico:" & DR(0).ToString & SW.Parametro.PonSaltoLinea & DR(1).ToString, 0, False)
+                    _core.Utilidades.W_Ko("LOTE " & lote & " BLOQUEADO" & SW.Parametro.PonSaltoLinea & "Técnico:" & DR(1).ToString & SW.Parametro.PonSaltoLinea & DR(2).ToString, 0, False)
                     Return True
                 Else
                     Return False
