@@ -205,6 +205,7 @@ Partial Public Class __Core
             ' 2024: "22" gives 24-22=2, which is over the grace year, so the lot is rejected; "23"
             ' and "24" are accepted.
             If lote_anyo.A_Integer - lote_semana.A_Integer > AÑOS_GRACIA Then Return False
+            If lote_semana.A_Integer > lote_anyo.A_Integer Then Return False
 
             Return True
         End Function
