@@ -59,7 +59,7 @@ Partial Public Class __Core
                 SQL = SQL & "                             WHERE EXP_CEBO_DELETED = 0" & vbCrLf
                 ' A code that is Nothing, empty or only spaces imports every non-deleted farm.
                 If Explotacion_ IsNot Nothing AndAlso Explotacion_.Trim <> "" Then
-                    SQL = SQL & "                             AND EXP_CEBO_CODIGO = '" & Explotacion_.SQL_EntreComillas & "'" & vbCrLf
+                    SQL = SQL & "                             AND EXP_CEBO_CODIGO = '" & Explotacion_.Replace("'", "''").SQL_EntreComillas & "'" & vbCrLf
                 End If
                 ' Farms are processed in ID order, so new supplier and site codes are handed out
                 ' in that order.
