@@ -204,7 +204,7 @@ Partial Public Class __Core
                         ' Purchase documents open in a separate StrTrazabilidad process in
                         ' ALBC mode. Sales documents open in this process.
                         If EsCompra(idContrato) Then
-                            Dim path As String = My.Application.Info.DirectoryPath & "\StrTrazabilidad.exe"
+                            Dim path As String = My.Application.Info.DirectoryPath & "\StrTrazabilidad" & If(SL.Sistema.es32bits, "32", "") & ".exe"
                             SW.Sistema.EjecutarArchivo(path, "USUARIO:" & _core.Identificacion.Usuario.Codigo & " INICIAR:ALBC:EDITAR:" & idPed)
                         Else
                             _core.Empresa.Docs.AlbV.WinPantallaEditarAlbV(idPed)
