@@ -140,7 +140,7 @@ Partial Public Class __Core
                 ''' <summary>
                 ''' Appends the header fields of a new note to campos and valores. The ByRef
                 ''' arguments come back holding the values actually used. False is returned for a
-                ''' blocked third party or a rejected date.
+                ''' blocked third party, a rejected date or when no number could be obtained.
                 ''' </summary>
                 Public Function CV_NuevoAlbC(ByRef campos() As String, ByRef valores() As Object, fechaEntrega As Date,
                                              tipoTercero As String, codTercero As String, codCentro As String,
@@ -165,6 +165,7 @@ Partial Public Class __Core
                     End If
 
                     Dim nuevoNum As Integer = SiguienteNumero(Empresa, delegacion, Ejercicio, serie)
+                    If nuevoNum = 0 Then Return False
                     ' The code joins company, branch, year, series and number with "~", with the
                     ' number padded to five digits. With series PC and number 37 it ends in
                     ' "~PC~00037".
