@@ -124,15 +124,15 @@ Partial Public Class __Core
 								Dim c As Integer = 0
 								For Each R As DataRow In Dt.Rows
 									Dim IdDetalle As String = R(0).ToString
-									' Only the first element passes True for incrementarUnPalet,
+									' Elements pass True for incrementarUnPalet until one is dispatched,
 									' so the whole group adds the pallet to the line once.
 									c += 1
 									Dim Cab As Boolean = False
-									If c = 1 Then Cab = True
+									If NumOk = 0 Then Cab = True
 									' Failed elements are logged and skipped. RespError is shared,
 									' so it keeps the last element's message even when the group
 									' as a whole returns True.
-									If ExpedicionPorId(CodPedido, LineaPedido, IdDetalle, Cab, Accion_NL_BL_IG_SL,, CodArticuloForzado,, KgsDetalle, UdsDetalle, PiezasDetalle, False, 0, desasignar, EsPt, ComprobarCaducidad, diasCaducidadMinimosFresco, porcVidaMinimaCong, ComprobarPeso, PesoMedio, Tolerancia, PesoMaximo, RespError) Then
+									If ExpedicionPorId(CodPedido, LineaPedido, IdDetalle, Cab, Accion_NL_BL_IG_SL,, CodArticuloForzado, RespPrecio, KgsDetalle, UdsDetalle, PiezasDetalle, False, 0, desasignar, EsPt, ComprobarCaducidad, diasCaducidadMinimosFresco, porcVidaMinimaCong, ComprobarPeso, PesoMedio, Tolerancia, PesoMaximo, RespError) Then
 										respUds += UdsDetalle
 										respPiezas += PiezasDetalle
 										respKgs += KgsDetalle
@@ -220,6 +220,10 @@ Partial Public Class __Core
 							' database first. The lookups below read only this database.
 							If UsarDbIds And desasignar = False Then
 								Dim R As DataRow = DbIds.DimeDataRow("SELECT * FROM ELEM_RECEPCION WHERE ID=" & Id.SQL_EntreComillas)
+								If R Is Nothing Then
+									RespError = "Error cargando datos del ID:" & Id
+									Return False
+								End If
 								If _core.Empresa.ProduccionElementos.EstaBloqueado(R, True) Then
 									RespError = Id & " está BLOQUEADO"
 									Return False
@@ -632,7 +636,7 @@ Partial Public Class __Core
 									Dim cd As String = "ID=" & _DB.SQL.PonComillas(Id)
 									' The event receives the element row as it reads after the
 									' update.
-									Dim tu As DataTable = _DB.DataTable("SELECT * FROM ELEM_RECEPCION WHERE " & cd)
+									Dim tu As DataTable = _DB.DataTable("SELECT * FROM " & TablaElem & " WHERE " & cd)
 
 									If Not tu Is Nothing Then
 										For Each R As DataRow In tu.Rows
@@ -647,7 +651,7 @@ Partial Public Class __Core
 								Return True
 							Else
 								MsgBox("Error grabando ID" & vbCrLf & RespError)
-								Return True
+								Return False
 							End If
 						End If
 
