@@ -197,7 +197,7 @@ Partial Public Class __Core
                     ' raised by 5. For example, prefix "ABC", day "123" and line "07" give
                     ' "ABC60273__yy". The two underscores are single-character LIKE wildcards, so
                     ' the query matches any counter for that day and line.
-                    Dim lote As String = prefijoLote & (df.Substring(0, 1).A_Integer + 5).ToString & numLinea.Substring(0, 1) & df.Substring(1, 1) & numLinea.Substring(1, 1) & df.Substring(2, 1) & "__" & Format(Now, "yy")
+                    Dim lote As String = prefijoLote & (df.Substring(0, 1).A_Integer + 5).ToString & numLinea.Substring(0, 1) & df.Substring(1, 1) & numLinea.Substring(1, 1) & df.Substring(2, 1) & "__" & Format(fecha, "yy")
 
                     '----BUsco el último
                     Dim sq As String = "SELECT Lote FROM " & Tabla & " WHERE LOTE LIKE " & lote.SQL_EntreComillas("'") & " ORDER BY LOTE DESC"
