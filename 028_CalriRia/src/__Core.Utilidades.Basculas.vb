@@ -293,7 +293,7 @@ Partial Public Class __Core
                             Dim dtUltimaLectura As DateTime = Now
                             Dim dtFinEspera As DateTime = DateAdd(DateInterval.Second, iSegundos, dtUltimaLectura)
                             Dim hubo_error As Boolean = False
-                            ' Each pass tries one reading. PROTCOM and BIZERBA-NT always leave
+                            ' Each pass tries one reading. PROTCOM, BIZERBA-NT and PREG always leave
                             ' after one pass, and TCP or serial leave once the reply is numeric.
                             ' Every other pass repeats until dtFinEspera, so with
                             ' SegundosEsperaPesoInestable at 0 there is normally a single pass.
@@ -330,7 +330,7 @@ Partial Public Class __Core
                                                 ' setting. The send happens only when Port is not
                                                 ' empty and IP_Puerto is numeric after that call.
                                                 ' Otherwise this pass sends nothing and hubo_error
-                                                ' keeps its value.
+                                                ' is set.
                                                 Dim Port As String = SL.Datos.VCad(IP_Puerto, ":")
                                                 ' An empty setting falls back to NumeroPuerto, and 0
                                                 ' falls back to 5031.
@@ -338,6 +338,7 @@ Partial Public Class __Core
                                                 If IP_Puerto = "0" Then
                                                     IP_Puerto = "5031"
                                                 End If
+                                                hubo_error = True
                                                 If Port <> "" AndAlso IsNumeric(IP_Puerto) Then
                                                     Dim IPpuerto As Integer = IP_Puerto.A_Integer
                                                     ' The default request when none is configured is
@@ -447,14 +448,15 @@ Partial Public Class __Core
                                                 ok = True
                                             Case "PREG", "PREGUNTAR"
                                                 Dim sPesoBruto As String = ""
-                                                ' Cancelling gives 0 and leaves ok as passed. Like
-                                                ' DEMO, this case does not leave the loop early.
+                                                ' Cancelling gives 0 and leaves ok as passed. This
+                                                ' case leaves the loop after one prompt.
                                                 If StrInputBox("PESO BRUTO:", sPesoBruto, True, False, "", False, False, True, False) Then
                                                     ok = True
                                                     dPeso = sPesoBruto.A_Decimal
                                                 Else
                                                     dPeso = 0
                                                 End If
+                                                Exit Do
                                             Case Else
 
                                                 Dim sRespuesta As String = ""
