@@ -829,6 +829,9 @@ Partial Public Class __Core
 
     Public Function DesconectarEmpresa() As Boolean
         Try
+            IniciarParametros = True
+            _Proceso = "Iniciar"
+            _TipoTransformacion = "Iniciar"
             Sistema.Empresa.Delegacion = ""
             Sistema.Empresa.Codigo = ""
             Me.Conexion.Desconectar(__Conexion.BasesDeDatos.dbEmpresa)
