@@ -74,7 +74,7 @@ Partial Public Class __Core
                     Dim Motivo As String = V(1).ToString
                     Dim Msg As String = "El tercero " & codTercero & " está bloqueado." & vbCrLf
 
-                    Msg &= "Fecha de bloqueo: " & Format(V(0), "dd/MM/yyyy hh:mm") & vbCrLf
+                    Msg &= "Fecha de bloqueo: " & Format(V(0), "dd/MM/yyyy HH:mm") & vbCrLf
                     Msg &= "Usuario: " & SL.Datos.VCad(Motivo, "-") & vbCrLf
                     Msg &= "Motivo: " & Motivo & vbCrLf
 
@@ -432,12 +432,12 @@ Partial Public Class __Core
                 Try
 
                     If EsCompra Then
-                        ' The table is cached per kind on first load, so later calls get it
-                        ' whatever PermitirInactivos is now; set z_DT_Clientes or z_DT_Proveedores
-                        ' to Nothing to force a reload.
-                        If Not z_DT_Proveedores Is Nothing Then Return z_DT_Proveedores
+                        ' The table of active parties is cached per kind on first load; searches
+                        ' that allow inactive parties read it fresh. Set z_DT_Clientes or
+                        ' z_DT_Proveedores to Nothing to force a reload.
+                        If Not PermitirInactivos AndAlso Not z_DT_Proveedores Is Nothing Then Return z_DT_Proveedores
                     Else
-                        If Not z_DT_Clientes Is Nothing Then Return z_DT_Clientes
+                        If Not PermitirInactivos AndAlso Not z_DT_Clientes Is Nothing Then Return z_DT_Clientes
                     End If
 
                     Dim SQL As String = "SELECT T.COD_TERCERO,T.NOMBRE,T.OTRO_NOMBRE,T.RAZON_SOCIAL"
@@ -486,6 +486,11 @@ Partial Public Class __Core
                         ' Rows with no EMPRESA are shared by every company. Rows of other
                         ' companies are excluded, and only when a company code is set.
                         SQL = SQL & " AND COALESCE(T.EMPRESA," & _core.dbE.SQL.PonComillas(_core.Sistema.Empresa.Codigo) & ")=" & _core.dbE.SQL.PonComillas(_core.Sistema.Empresa.Codigo)
+                    End If
+                    If PermitirInactivos Then
+                        Dim DTInactivos As DataTable = _core.dbE.DataTable(SQL, Nothing, "Table", False)
+                        DTInactivos.TableName = If(EsCompra, "Pro", "Cli")
+                        Return DTInactivos
                     End If
                     If EsCompra Then
                         z_DT_Proveedores = _core.dbE.DataTable(SQL, Nothing, "Table", False)
