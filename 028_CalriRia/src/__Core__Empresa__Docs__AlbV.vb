@@ -245,12 +245,13 @@ Partial Public Class __Core
                 End Function
                 Public Function WinPantallaSeleccionarLineaExpedicion(CodPedido As String, Id As String) As Integer
                     Try
-                        Dim f As New FrmExpSeleccionaLinea(_core)
-                        f.z_CodPedido = CodPedido
-                        f.z_Id = Id
-                        ' Returns 0 when the dialog is not confirmed or fails, so 0 means no line
-                        ' chosen.
-                        If f.ShowDialog = DialogResult.OK Then Return f.z_Linea
+                        Using f As New FrmExpSeleccionaLinea(_core)
+                            f.z_CodPedido = CodPedido
+                            f.z_Id = Id
+                            ' Returns 0 when the dialog is not confirmed or fails, so 0 means no line
+                            ' chosen.
+                            If f.ShowDialog = DialogResult.OK Then Return f.z_Linea
+                        End Using
                     Catch ex As Exception
                         MostrarError(ex)
                     End Try
@@ -383,6 +384,7 @@ Partial Public Class __Core
                         For Each drx In dtIds.Rows
                             IDX = drx(0).ToString
                             drx = _core.Empresa.ProduccionElementos.DataRow(IDX)
+                            If drx Is Nothing Then Continue For
                             DESTINO = drx("Destino").ToString
                             If DESTINO = "Almacen" Then
                                 CODPED = drx("COD_PEDIDO_VENTA").ToString
