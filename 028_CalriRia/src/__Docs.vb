@@ -251,9 +251,9 @@ Partial Public Class __Docs
                         End If
 
                     End If
-                    ' Whatever the fallback lookup finds, no line is written here and 0 is
-                    ' returned, so callers always see 0 for an article without a name.
-                    Return 0
+                    ' When no usable fallback article is found, no line is written here and 0 is
+                    ' returned; otherwise the line is written with the fallback article.
+                    If Nombre = "" Then Return 0
                 End If
 
                 If Descripcion <> "" Then
