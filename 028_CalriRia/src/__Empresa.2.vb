@@ -126,7 +126,7 @@ Partial Public Class __Core
             ''' means the form raised an exception.
             ''' </summary>
             Public Function WinPantallaEditar(SSCC As String) As Boolean
-                Dim xf As XF_PesoBrutoPalet
+                Dim xf As XF_PesoBrutoPalet = Nothing
                 Try
                     xf = New XF_PesoBrutoPalet(_core, SSCC, XF_PesoBrutoPalet.Acciones.EditarPalet, "", "")
                     xf.ShowDialog()
@@ -135,6 +135,8 @@ Partial Public Class __Core
                 Catch ex As Exception
                     MostrarError(ex, "")
                     WinPantallaEditar = False
+                Finally
+                    If xf IsNot Nothing Then xf.Dispose()
                 End Try
 
             End Function
@@ -322,7 +324,7 @@ Partial Public Class __Core
             End Function
 
             Public Function WinPantallaPreguntarPesoBruto(SSCC As String) As Boolean
-                Dim xf As XF_PesoBrutoPalet
+                Dim xf As XF_PesoBrutoPalet = Nothing
                 Try
                     xf = New XF_PesoBrutoPalet(_core, SSCC, XF_PesoBrutoPalet.Acciones.AsignarPesoBruto, "", "")
                     ' True only when the dialog closes with OK. Cancelling or an exception
@@ -333,6 +335,8 @@ Partial Public Class __Core
                 Catch ex As Exception
                     MostrarError(ex, "")
                     Return False
+                Finally
+                    If xf IsNot Nothing Then xf.Dispose()
                 End Try
 
             End Function
@@ -345,7 +349,7 @@ Partial Public Class __Core
             ''' <returns>Devuelve el sscc o "" si se ha cancelado</returns>
             Function WinPantallaNuevoPaletMonolote(Optional ByVal loteDefecto As String = "", Optional ByVal reagrupacion As String = "") As String
                 WinPantallaNuevoPaletMonolote = ""
-                Dim xf As XF_PesoBrutoPalet
+                Dim xf As XF_PesoBrutoPalet = Nothing
                 Try
                     Dim sscc As String
 
@@ -363,6 +367,8 @@ Partial Public Class __Core
                 Catch ex As Exception
                     MostrarError(ex, "")
                     Return ""
+                Finally
+                    If xf IsNot Nothing Then xf.Dispose()
                 End Try
 
             End Function
@@ -375,7 +381,7 @@ Partial Public Class __Core
             ''' <returns>Devuelve el sscc o "" si se ha cancelado</returns>
             Function WinPantallaNuevoPaletMultilote(Optional ByVal loteDefecto As String = "", Optional ByVal reagrupacion As String = "") As String
                 WinPantallaNuevoPaletMultilote = ""
-                Dim xf As XF_PesoBrutoPalet
+                Dim xf As XF_PesoBrutoPalet = Nothing
                 Try
                     Dim sscc As String
 
@@ -392,6 +398,8 @@ Partial Public Class __Core
                 Catch ex As Exception
                     MostrarError(ex, "")
                     Return ""
+                Finally
+                    If xf IsNot Nothing Then xf.Dispose()
                 End Try
 
             End Function
