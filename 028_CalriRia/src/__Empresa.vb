@@ -49,6 +49,7 @@ Partial Public Class __Core
                         ' cleared for the caller.
                         If oValores Is Nothing Then
                             RespExiste = False
+                            System.Windows.Forms.Cursor.Current = CursorOld
                             SW.Util.DarMensaje("No encontrado " & codPedido)
                             codPedido = ""
                             Return False
@@ -79,8 +80,10 @@ Partial Public Class __Core
                             Cursor.Current = CursorOld
                             Return True
                         End If
+                        System.Windows.Forms.Cursor.Current = CursorOld
                         Return False
                     Catch ex As Exception
+                        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                         SW.Util.MostrarError(ex, "")
                         Return False
                     End Try
@@ -295,6 +298,7 @@ Partial Public Class __Core
                         ' format.
                         If _core.Empresa.Docs.AlbV.EstaCerrado(CodPedido, FechaCierre) Then
                             MsgBox("El pedido " & CodPedido & " fue cerrado el " & Format(FechaCierre, "G"), MsgBoxStyle.Exclamation)
+                            WinEditar.Dispose()
                             Return False
                         End If
                         Dim CodTercero As String = DimeTercero(CodPedido)
