@@ -21,6 +21,7 @@ Public Class __Logistica
 #Region "PARTE"
     Private _parte As String
     Private _lineaParte As Integer
+    Private _cargandoLineaParte As Boolean
 #End Region
     Private _drArticulo As DataRow
 
@@ -159,7 +160,7 @@ Public Class __Logistica
             _codArticulo = value
             ' An unchanged code returns before the part line is reset.
             If _codArticulo = codArticuloAnterior Then Return
-            _lineaParte = 0
+            If Not _cargandoLineaParte Then _lineaParte = 0
             If CodArticulo = "" Then
                 _drArticulo = Nothing
                 _nombreArticulo = ""
@@ -1177,7 +1178,12 @@ Public Class __Logistica
                 ' CodArticulo is assigned before reading defaults because its setter loads
                 ' _drArticulo, which CargarDatosParteArticulo reads. A missing line leaves drParte
                 ' as Nothing, and article defaults are used.
-                Me.CodArticulo = drParte(0).ToString
+                _cargandoLineaParte = True
+                Try
+                    Me.CodArticulo = drParte(0).ToString
+                Finally
+                    _cargandoLineaParte = False
+                End Try
             End If
             Return CargarDatosParteArticulo(drParte)
         ElseIf Not _codArticulo = "" Then
