@@ -77,8 +77,8 @@ Partial Public Class __Core
                         End If
 
                         ' The current user is recorded as UsuarioCrea, with Now as FechaCrea.
-                        ' Actualizar uses this same list, so an update also writes both with the
-                        ' editing user and time.
+                        ' Actualizar uses this same list but drops both before writing, so an
+                        ' update keeps the original creation data.
                         Dim usu As String = _core.Identificacion.Usuario.Codigo
 
                         estadoVet = VCad(estadoVet, "")
@@ -278,6 +278,17 @@ Partial Public Class __Core
                         Return True
                     End Function
 
+                    Private Sub QuitarCampo(ByRef campos() As String, ByRef valores() As Object, ByVal nombre As String)
+                        Dim i As Integer = System.Array.IndexOf(campos, nombre)
+                        If i < 0 Then Return
+                        Dim c As New System.Collections.Generic.List(Of String)(campos)
+                        Dim v As New System.Collections.Generic.List(Of Object)(valores)
+                        c.RemoveAt(i)
+                        v.RemoveAt(i)
+                        campos = c.ToArray()
+                        valores = v.ToArray()
+                    End Sub
+
 
                     ''' <summary>
                     ''' Inserts a line from the same arguments as CV. linea is passed by reference
@@ -342,7 +353,8 @@ Partial Public Class __Core
 
                     ''' <summary>
                     ''' Updates a line with the full column list from CV, so every field in it is
-                    ''' rewritten, including blanks from omitted optional arguments.
+                    ''' rewritten, including blanks from omitted optional arguments, except
+                    ''' FechaCrea and UsuarioCrea, which keep their original values.
                     ''' </summary>
                     Overloads Function Actualizar(ByVal idPartida As Integer, ByVal linea As Integer,
                                 ByVal codArticulo As String, ByVal estado As String, ByVal sFechaMat As String, ByVal numeroMat As Integer, ByVal crotal As String, ByVal sexo As String,
@@ -386,6 +398,8 @@ Partial Public Class __Core
                                   docDib, docHoja, docDeclaracion, docGuia, docConduce, docAutoriza, bajaAnteMortem, programaCalidad,
                                   marcaPelo, numeroPelo, rito, guia, seguro, crotal2, crotalMadre, provincia, estadoVet, observacion, obsHigado,
                                   decHigado, decPulmon, decRinon, decCorazon, decDigestivo, decCabeza, decPiel, sFechaIntervencion, usuIntervencion, motivoIntervencion, sFechaLiberacion, usuarioLiberacion, checks) Then
+                            QuitarCampo(campos, valores, "FechaCrea")
+                            QuitarCampo(campos, valores, "UsuarioCrea")
                             Return Actualizar(idPartida, linea, campos, valores)
                         Else
                             Return False
