@@ -70,6 +70,7 @@ Partial Public Class __Core
                         If AplicarFormato Then
                             If AplicarFormatoPrecio Then
                                 strFPrec = ValorCampo_s(DivOrigen, "FormatoPrecios", False)
+                                If strFPrec = "" Then strFPrec = ValorCampo_s(DivOrigen, "FormatoImportes", False)
                                 ' Rounds by formatting to text and parsing back, so the result
                                 ' carries exactly the format's decimals.
                                 ValAbs = Format(ValAbs, strFPrec).A_Double
@@ -374,7 +375,7 @@ Partial Public Class __Core
                 _core = core_
             End Sub
             Public Function PerfilDefecto() As String
-                Return PerfilDefecto(_core.Conexion.Identificacion.Perfil)
+                Return PerfilDefecto(_core.Identificacion.Usuario.Codigo)
             End Function
             Public Function PerfilDefecto(usuario As String) As String
                 Return ValorCampo_s(usuario, "Perfil", False)
