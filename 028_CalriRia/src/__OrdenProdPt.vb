@@ -109,7 +109,7 @@ Partial Public Class __Core
                     If lineaProduccion = "" Then
                         ' This is a column expression, so it is left unquoted.
                         lineaProduccion = "A.LINEA_PR"
-                        filtro &= " AND A.LINEA_PR IS NOT NULL AND P.LineaProduccion IS NULL"
+                        filtro = "(" & filtro & ") AND A.LINEA_PR IS NOT NULL AND P.LineaProduccion IS NULL"
                     Else
                         lineaProduccion = _DB.SQL.PonComillas(lineaProduccion)
                     End If
