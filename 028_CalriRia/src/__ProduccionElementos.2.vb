@@ -129,8 +129,8 @@ Partial Public Class __Core
                 _DB.EjecutarSql(Sql)
 
                 ' The backup runs only when enabled and the ID is longer than 10 characters. If it
-                ' copies 0 rows, a message is shown; if it throws, the exception is ignored. The
-                ' deletion goes on in both cases.
+                ' copies 0 rows, a message is shown and the deletion goes on; if it throws, the
+                ' error is shown and nothing more is deleted.
                 If GuardarElementosBorrados And Id.Length > 10 Then
                     'Copiamos su contenido a la tabla ELEM_BORRADOS
                     Sql = "SELECT * FROM " + Tabla + " WHERE " + CondicionId
@@ -142,7 +142,8 @@ Partial Public Class __Core
                             MsgBox("Error guardando backup del registro " + Id)
                         End If
                     Catch ex As Exception
-
+                        SW.Util.MostrarError(ex)
+                        Return False
                     End Try
                 End If
                 Sql = "DELETE FROM ELEM_PROC WHERE " + CondicionId
@@ -312,7 +313,9 @@ Partial Public Class __Core
                     Sql += ",Cantidad=(1-TIPO_PR)*(PESO_BRUTO-TARA)+TIPO_PR*NUM_BULTOS"
                     Sql += ",CantidadOrigen=(1-TIPO_PR)*(PESO_BRUTO-TARA)+TIPO_PR*NUM_BULTOS"
                     Sql += ",CantidadDestino=(1-TIPO_PR)*(PESO_BRUTO-TARA)+TIPO_PR*NUM_BULTOS"
-                    Sql += " WHERE " + Filtro
+                    If Filtro <> "" Then
+                        Sql += " WHERE " + Filtro
+                    End If
                     If _DB.EjecutarSql(Sql) Then Return True
                     Return False
                 Catch ex As Exception
