@@ -171,10 +171,10 @@ Partial Public Class __Core
                 End If
 
                 ' A code of 20 or more characters that starts with "00" drops that prefix and
-                ' sends the next 18 characters straight to Actualizar, not to the grouping branch
-                ' below. This test must stay before the length-18 one.
+                ' keeps the next 18 characters, which the grouping branch below then handles.
+                ' This test must stay before the length-18 one.
                 If id.Length >= 20 AndAlso id.Substring(0, 2) = "00" Then
-                    Return Actualizar(id.Substring(2, 18), campos, valores)
+                    id = id.Substring(2, 18)
                 End If
 
                 ' An 18-character code is a grouping, so every element in it is updated. The
