@@ -54,7 +54,11 @@ Partial Public Class frmContrato
                 Dim linea As Integer = _core.dbE.A_Integer(rContratoLinea("Linea"))
                 Dim clave As String = IdContrato & "," & linea
                 rContratoLinea = _core.Empresa.Contratos.LineasContrato.DataRow(clave)
-                If rContratoLinea Is Nothing Then MsgBox("No encontrada la línea: " & clave)
+                If rContratoLinea Is Nothing Then
+                    MsgBox("No encontrada la línea: " & clave)
+                    VaciarLinea()
+                    Return False
+                End If
 
                 Dim codMoneda As String = CoMoneda.Text
 
