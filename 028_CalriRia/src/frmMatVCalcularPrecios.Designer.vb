@@ -157,9 +157,10 @@ Partial Class FrmMatVCalcularPrecios
         '
         'RaFecha
         '
+        Me.RaFecha.EditValue = True
         Me.RaFecha.Location = New System.Drawing.Point(12, 134)
         Me.RaFecha.Name = "RaFecha"
-        Me.RaFecha.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(Nothing, "Fecha actual"), New DevExpress.XtraEditors.Controls.RadioGroupItem(Nothing, "Indicar fecha")})
+        Me.RaFecha.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(True, "Fecha actual"), New DevExpress.XtraEditors.Controls.RadioGroupItem(Nothing, "Indicar fecha")})
         Me.RaFecha.Size = New System.Drawing.Size(179, 67)
         Me.RaFecha.TabIndex = 5
         '
