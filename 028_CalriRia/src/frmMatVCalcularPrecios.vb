@@ -66,9 +66,10 @@ Public Class FrmMatVCalcularPrecios
 
             _core.Empresa.MatV.Tarifas.WinRellenaCombo(SL_Tarifa, "{OmitirAnulados}", "{CampoNombre}", False, "", "", False)
             ' Prefills today so switching to a chosen date starts from a parseable value.
-            TFecha.Text = Format(Now(), "dd/MM/yyyy")
+            TFecha.Text = Now().ToShortDateString()
 
         Catch ex As Exception
+            Util.MostrarError(ex, "")
         End Try
 
     End Sub
@@ -130,6 +131,11 @@ Public Class FrmMatVCalcularPrecios
 
         Catch ex As Exception
             Util.MostrarError(ex, "")
+            BAceptar.Enabled = True
+            RaFecha.Enabled = True
+            RaTarifa.Enabled = True
+            GrFecha.Enabled = True
+            GrTarifa.Enabled = True
             Return False
         End Try
 
