@@ -86,7 +86,7 @@ Partial Public Class __Core
 				End Try
 			End Function
 
-			Public Function WinRellenaLayoutTipos(tipoGrupo As String, parte As String, ordenProd As String, codArticulos As String, layOutTipos As DevExpress.XtraLayout.LayoutControl, Sub_BotonClick As EventHandler, Optional ByRef numTipos As Integer = 0, Optional coefW As Double = 1, Optional coefH As Double = 1, Optional coefF As Double = 1) As Boolean
+			Public Function WinRellenaLayoutTipos(tipoGrupo As String, parte As String, ordenProd As String, codArticulos As String, layOutTipos As DevExpress.XtraLayout.LayoutControl, Sub_BotonClick As EventHandler, Optional ByRef numTipos As Integer = 0, Optional coefW As Double = 1, Optional coefH As Double = 1, Optional coefF As Double = 1, Optional campoParte As String = "COD_PIEZAS") As Boolean
 
 				' Zero coefficients count as 1, so sizes and fonts never collapse to zero.
 				If coefW = 0 Then coefW = 1
@@ -138,7 +138,7 @@ Partial Public Class __Core
 					' parte takes precedence over ordenProd. The JOIN and the WHERE filter must
 					' use the same branch, or P is filtered without being joined.
 					If parte <> "" Then
-						sql &= " JOIN TB_PARTES_PT P ON P.COD_PIEZAS=A.COD_ARTICULO"
+						sql &= " JOIN TB_PARTES_PT P ON P." & campoParte & "=A.COD_ARTICULO"
 					ElseIf ordenProd <> "" Then
 						sql &= " JOIN P_OrdenProdPt P ON P.CodArticulo=A.COD_ARTICULO"
 					End If
@@ -163,7 +163,7 @@ Partial Public Class __Core
 					sql &= " FROM UT_Grupos G"
 					sql &= " JOIN UT_GruposLin L ON L.TipoGrupo=G.TipoGrupo AND L.Grupo=G.Grupo"
 					If parte <> "" Then
-						sql &= " JOIN TB_PARTES_PT P ON P.COD_PIEZAS=L.Codigo"
+						sql &= " JOIN TB_PARTES_PT P ON P." & campoParte & "=L.Codigo"
 					ElseIf ordenProd <> "" Then
 						sql &= " JOIN P_OrdenProdPt P ON P.CodArticulo=L.Codigo"
 					End If

@@ -231,7 +231,7 @@ Friend Class XF_PesajePorTipos
             End If
             Dim SoloConPiezas As Boolean
             SoloConPiezas = True
-            RellenaTipos = _ST.Core.Empresa.Articulos.WinRellenaLayoutTipos(_tipoGrupo, _Parte, _ordenProd, _CodArticulos, LayoutTipos, AddressOf CheckTipo_Click, _NTipos, _CoefW, _CoefH, _CoefF)
+            RellenaTipos = _ST.Core.Empresa.Articulos.WinRellenaLayoutTipos(_tipoGrupo, _Parte, _ordenProd, _CodArticulos, LayoutTipos, AddressOf CheckTipo_Click, _NTipos, _CoefW, _CoefH, _CoefF, If(_FPesaje.Operacion = FOpPesaje.TiposOperacion.Piezas, "COD_PIEZAS", "COD_CAJAS"))
 
         Catch sq As Exception
             Util.MostrarError(sq, "")
