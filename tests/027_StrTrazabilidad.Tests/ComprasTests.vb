@@ -186,6 +186,31 @@ Public Class ComprasTests
         End Using
     End Sub
 
+    ' Compras › MRP of December 2026, calculated: a customer order of 50 kg of MRV, with no stock
+    ' and nothing bought, takes 50 kg from the balance, so a purchase of 50 kg is suggested.
+    <Fact>
+    Public Sub Mrp_Calcular_UnPedidoDeClienteSinStockSugiereComprarlo()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='MRV'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO, CH_RECEPCION) VALUES ('MRV', 'Lomo', 0, 1)")
+            b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO='PVMRV'")
+            b.Sql("DELETE FROM TB_ELEM_PEDIDO WHERE COD_PEDIDO='PVMRV'")
+            b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, COD_TERCERO, FECHA_ENTREGA) VALUES ('PVMRV', 'CMRP', '2026-12-15')")
+            b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, Peso, TIPO_PRECIO) VALUES ('PVMRV', 1, 'MRV', 50, 0)")
+            b.Sql("INSERT INTO MRP_Cab (Nombre, Fecha, Desde, Hasta) VALUES ('MRP diciembre', '2026-12-01', '2026-12-01', '2026-12-31')")
+            Dim id = b.Valor("SELECT MAX(Id) FROM MRP_Cab")
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(m.MrpMenuItem)
+            Dim x = Base027.Abierto("XF_MRP")
+            Base027.Llamar(x, "BBI_Lista_ItemClick", Nothing, Nothing)
+            Dim cab = DirectCast(DirectCast(Base027.Ctl(x, "GridCab"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            cab.FocusedRowHandle = Enumerable.Range(0, cab.RowCount).First(Function(i) cab.GetDataRow(i)("Id").ToString = id)
+            Base027.Llamar(x, "BBI_Calcular_ItemClick", Nothing, Nothing)
+            Dim movs = b.Valor("SELECT GROUP_CONCAT(TipoMov || ':' || Cantidad, ' ') FROM (SELECT * FROM MRP_Mov WHERE Id=" & id & " AND CodArticulo='MRV' ORDER BY Movimiento)")
+            Assert.True(movs = "Venta:-50 Sugerencia:50", movs & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
     ' A purchase order of series AB (a code of 21 characters) with a line: its lines read with
     ' the columns' declared lengths.
     <Fact>
