@@ -328,6 +328,27 @@ Public Class VentasTests
         End Using
     End Sub
 
+    ' An inventory count with a line of S9: Borrar in its window removes the line, and no window
+    ' to edit it opens after the message that it was deleted.
+    <Fact>
+    Public Sub Inventario_BorrarLinea_NoAbreSuEdicion()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='S9'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO,NOMBRE,StockPorSaldos) VALUES ('S9','Panceta',1)")
+            b.Sql("INSERT INTO AL_Inventarios (Nombre,Almacen,Fecha) VALUES ('Recuento S9','AL9','2026-12-14')")
+            Dim inv = CInt(b.Valor("SELECT MAX(Inventario) FROM AL_Inventarios"))
+            b.Sql("INSERT INTO AL_InventariosLin (Inventario,CodArticulo,Unidades,kg,Importe) VALUES (" & inv & ",'S9',3,12,24)")
+            Dim f = b.Mostrar(New StrTrazabilidad.XF_Inventario(inv))
+            Dim v = DirectCast(DirectCast(Base027.Ctl(f, "GridControlInv"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetDataRow(i)("CodArticulo").ToString = "S9")
+            Base027.Llamar(f, "BBorrar_Click", Nothing, EventArgs.Empty)
+            Base027.Pausa()
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM AL_InventariosLin WHERE Inventario=" & inv))
+            Assert.True(b.Dialogos.Vistos.All(Function(d) d.StartsWith("Mensaje: Registro borrado")), String.Join(" / ", b.Dialogos.Vistos))
+            f.Close()
+        End Using
+    End Sub
+
     ' A conformed purchase note and an inventory saved in its window move an article kept by
     ' balances: Almacén por saldos shows the note's series-number beside its movement, and
     ' Recalcular stock takes the inventory's count as the balance.
