@@ -118,6 +118,8 @@ Partial Public Class FrmEditarID
 
             If IsDate(_dr("Fecha_PREF")) Then
                 TFechaPref.Text = Format(_dr("Fecha_PREF"), "dd/MM/yyyy")
+                LFechaPref.Visible = True
+                TFechaPref.Visible = True
             Else
                 LFechaPref.Visible = False
                 TFechaPref.Visible = False
@@ -129,6 +131,8 @@ Partial Public Class FrmEditarID
                 ' values stored at midnight, and other times stay visible. This only matches when
                 ' the current culture prints the hour without a leading zero.
                 TFechaBloqueo.Text = Format(_dr("FechaBloqueo"), "G").Replace(" 0:00:00", "")
+                LFechaBloqueo.Visible = True
+                TFechaBloqueo.Visible = True
 
             Else
 
@@ -141,6 +145,8 @@ Partial Public Class FrmEditarID
 
                 TFechaCreacion.Text = Format(_dr("FechaCREA"), "G").Replace(" 0:00:00", "")
 
+            Else
+                TFechaCreacion.Text = ""
             End If
 
             TUsuarioCrea.Text = _dr("UsuCrea").ToString
@@ -150,6 +156,8 @@ Partial Public Class FrmEditarID
             If IsDate(_dr("Fecha_Nacimiento")) Then
                 TFechaNacimiento.Text = Format(_dr("Fecha_Nacimiento"), "G")
                 TFechaNacimiento.Text = TFechaNacimiento.Text.Replace(" 0:00:00", "")
+            Else
+                TFechaNacimiento.Text = ""
             End If
 
             TPaisCrianza.Text = _dr("PAIS_CRIANZA").ToString
@@ -165,6 +173,8 @@ Partial Public Class FrmEditarID
             If IsDate(_dr("Fecha_Matanza")) Then
                 TFechaMatanza.Text = Format(_dr("Fecha_Matanza"), "G")
                 TFechaMatanza.Text = TFechaMatanza.Text.Replace(" 0:00:00", "")
+            Else
+                TFechaMatanza.Text = ""
             End If
 
             TOrdenMatanza.Text = _dr("ORDEN").ToString
@@ -200,6 +210,8 @@ Partial Public Class FrmEditarID
                 TFechaProduccion.Text = Format(_dr("Fecha_PROD"), "G")
                 TFechaProduccion.Text = TFechaProduccion.Text.Replace(" 0:00:00", "")
 
+            Else
+                TFechaProduccion.Text = ""
             End If
 
             If IsDate(_dr("FechaEnvasado")) Then
@@ -209,9 +221,7 @@ Partial Public Class FrmEditarID
 
                 ' Packing date is shown only when it differs from the production date. The
                 ' comparison uses the already formatted texts.
-                If TFechaEnvasado.Text = TFechaProduccion.Text Then
-                    TFechaEnvasado.Visible = False
-                End If
+                TFechaEnvasado.Visible = TFechaEnvasado.Text <> TFechaProduccion.Text
 
 
             Else
@@ -225,6 +235,8 @@ Partial Public Class FrmEditarID
                 TFechaRecepcion.Text = Format(_dr("FechaRec"), "G")
                 TFechaRecepcion.Text = TFechaRecepcion.Text.Replace(" 0:00:00", "")
 
+            Else
+                TFechaRecepcion.Text = ""
             End If
 
             ' The logistics viewer only displays this record. Its setup, weight and timer buttons
@@ -261,11 +273,15 @@ Partial Public Class FrmEditarID
             If IsDate(_dr("Fecha_UBICA")) Then
                 TFechaUbicacion.Text = Format(_dr("Fecha_UBICA"), "G")
                 TFechaUbicacion.Text = TFechaUbicacion.Text.Replace(" 0:00:00", "")
+            Else
+                TFechaUbicacion.Text = ""
             End If
 
             If IsDate(_dr("FechaCong")) Then
 
                 TFechaCongelacion.Text = Format(_dr("FechaCong"), "G").Replace(" 0:00:00", "")
+                LFechaCongelacion.Visible = True
+                TFechaCongelacion.Visible = True
 
             Else
 
@@ -361,12 +377,16 @@ Partial Public Class FrmEditarID
 
                 End If
 
+            Else
+                TFechaEntrada.Text = ""
             End If
 
             If IsDate(_dr("Fechaventa")) Then
 
                 TFechaVenta.Text = Format(_dr("FechaVENTA"), "G").Replace(" 0:00:00", "")
 
+            Else
+                TFechaVenta.Text = ""
             End If
 
             TPrecioVenta.Text = Format(_core.dbE.A_Decimal(_dr("PrecioVenta")), "#,###,##0.00##")
