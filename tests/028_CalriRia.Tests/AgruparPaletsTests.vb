@@ -28,4 +28,19 @@ Public Class AgruparPaletsTests
         End Using
     End Sub
 
+    ' A pallet whose only box is already sold: its reading leaves no box to regroup, so nothing
+    ' is saved and the sold box keeps its pallet.
+    <Fact>
+    Public Sub UnPaletSinCajasAdmitidasNoSeGraba()
+        Using b As New Base
+            b.Sql("DELETE FROM ELEM_RECEPCION")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, COD_PALET, PESO_BRUTO, TARA, NUM_BULTOS, TipoRegistro, Destino, FechaVenta) VALUES ('2000000000024', 'A3', '384000000000000024', 20.5, 0.5, 1, 'CJ', 'Vendido', GETDATE())")
+            Dim f = b.Mostrar(New FrmAgruparPalets(b.Core))
+            CType(Base.Ctl(f, "TNumeroPalets"), Control).Text = "0"
+            Assert.False(CBool(Base.Llamar(f, "ProcesarId", "384000000000000024")))
+            Assert.False(CBool(Base.Llamar(f, "Grabar")))
+            Assert.Equal("384000000000000024", b.Valor("SELECT COD_PALET FROM ELEM_RECEPCION WHERE ID='2000000000024'"))
+        End Using
+    End Sub
+
 End Class
