@@ -1,0 +1,17 @@
+' The weighing viewer (StrVisor) in its window (FrmVisor).
+Public Class VisorTests
+
+    ' A gross weight that the program sets (a tare applied, a weight shared out) is the one the
+    ' viewer's weight box shows.
+    <Fact>
+    Public Sub ElPesoBrutoQueFijaElProgramaSeVeEnElVisor()
+        Using b As New Base
+            b.Sql("DELETE FROM TB_BASCULAS")
+            Dim f = b.Mostrar(New FrmVisor(b.Core))
+            Dim v As StrVisor = Base.Ctl(f, "StrVisor1")
+            v.Logistica.PesoBrutoVisor = 12.5D
+            Assert.Equal(12.5D, CDec(CType(Base.Ctl(v, "TPesoBrutoVisor"), Control).Text))
+        End Using
+    End Sub
+
+End Class
