@@ -55,4 +55,19 @@ Public Class PesoPaletTests
         End Using
     End Sub
 
+    ' A pallet of two box records of the same box (0.5 kg each: 10 boxes with 5 kg, 12 with 6 kg):
+    ' the screen shows that one tare of a box.
+    <Fact>
+    Public Sub DosRegistrosConLaMismaCajaMuestranSuTaraDeUnaCaja()
+        Using b As New Base
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='A2'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PALET) VALUES ('A2', 'Panceta', 'EUR')")
+            b.Sql("DELETE FROM ELEM_RECEPCION")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, COD_PALET, NumCajas, TaraCajas, TipoCaja, NumPalets, TaraPalets, TipoPalet, TipoRegistro) VALUES (3, 'A2', 105, 5, 10, '384000000000000031', 0, 0, '', 0, 0, '', 'PL')")
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, COD_PALET, NumCajas, TaraCajas, TipoCaja, NumPalets, TaraPalets, TipoPalet, TipoRegistro) VALUES (4, 'A2', 126, 6, 12, '384000000000000031', 0, 0, '', 0, 0, '', 'PL')")
+            Dim f = b.Mostrar(New XF_PesoBrutoPalet(b.Core, "384000000000000031", XF_PesoBrutoPalet.Acciones.AsignarPesoBruto))
+            Assert.Equal(0.5D, CDec(CType(Base.Ctl(f, "TTaraCaja"), Control).Text))
+        End Using
+    End Sub
+
 End Class
