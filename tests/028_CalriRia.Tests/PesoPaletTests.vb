@@ -70,4 +70,15 @@ Public Class PesoPaletTests
         End Using
     End Sub
 
+    ' Editing a pallet with no SSCC: the message is shown and the window closes as cancelled.
+    <Fact>
+    Public Sub EditarUnPaletSinSsccSeCancela()
+        Using b As New Base
+            Using f As New XF_PesoBrutoPalet(b.Core, "", XF_PesoBrutoPalet.Acciones.EditarPalet)
+                Assert.Equal(DialogResult.Cancel, f.ShowDialog())
+            End Using
+            Assert.Equal(1, b.Dialogos.Vistos.Count)
+        End Using
+    End Sub
+
 End Class
