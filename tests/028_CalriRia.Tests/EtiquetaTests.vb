@@ -36,4 +36,17 @@ Public Class EtiquetaTests
         End Using
     End Sub
 
+    ' The {LOTE} of an order's label is the lot of the order's last line (lines of lots L1, then L2).
+    <Fact>
+    Public Sub ElLoteDeLaEtiquetaDelPedidoEsElDeSuUltimaLinea()
+        Using b As New Base
+            b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO='PLOT'")
+            b.Sql("DELETE FROM TB_ELEM_PEDIDO WHERE COD_PEDIDO='PLOT'")
+            b.Sql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, COD_TERCERO) VALUES ('PLOT', 'C1')")
+            b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, LOTE) VALUES ('PLOT', 1, 'L1')")
+            b.Sql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, LOTE) VALUES ('PLOT', 2, 'L2')")
+            Assert.Equal("L2", b.Core.Utilidades.Etiquetado.ReemplazarVariablesAlbV("{LOTE}", "PLOT"))
+        End Using
+    End Sub
+
 End Class
