@@ -408,8 +408,9 @@ Partial Public Class __Core
 
         Function W_Ok(Optional ByVal mensaje As String = "", Optional ByVal milisegundos As Integer = 0) As Boolean
             Try
-                Dim frm As New FrmOk(_core, mensaje, FrmOk.TiposPantallas.Ok, milisegundos, False)
-                frm.ShowDialog()
+                Using frm As New FrmOk(_core, mensaje, FrmOk.TiposPantallas.Ok, milisegundos, False)
+                    frm.ShowDialog()
+                End Using
                 Return True
             Catch ex As Exception
                 Util.MostrarError(ex, "")
@@ -433,14 +434,15 @@ Partial Public Class __Core
         'False -> No
         Function W_Info(Optional ByVal mensaje As String = "", Optional ByVal milisegundos As Integer = 0) As Boolean
             Try
-                Dim frm As New FrmOk(_core, mensaje, FrmOk.TiposPantallas.Info, milisegundos, False)
-                ' Only an explicit Yes gives True. Any other result, including a timeout close,
-                ' gives False.
-                If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
-                    Return True
-                Else
-                    Return False
-                End If
+                Using frm As New FrmOk(_core, mensaje, FrmOk.TiposPantallas.Info, milisegundos, False)
+                    ' Only an explicit Yes gives True. Any other result, including a timeout close,
+                    ' gives False.
+                    If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
+                        Return True
+                    Else
+                        Return False
+                    End If
+                End Using
             Catch ex As Exception
                 Util.MostrarError(ex, "")
                 Return False
@@ -451,12 +453,13 @@ Partial Public Class __Core
         'False -> No
         Function W_SiNo(Optional ByVal mensaje As String = "", Optional ByVal milisegundos As Integer = 0) As Boolean
             Try
-                Dim frm As New FrmOk(_core, mensaje, FrmOk.TiposPantallas.SiNo, milisegundos, False)
-                If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
-                    Return True
-                Else
-                    Return False
-                End If
+                Using frm As New FrmOk(_core, mensaje, FrmOk.TiposPantallas.SiNo, milisegundos, False)
+                    If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
+                        Return True
+                    Else
+                        Return False
+                    End If
+                End Using
             Catch ex As Exception
                 Util.MostrarError(ex, "")
                 Return False
