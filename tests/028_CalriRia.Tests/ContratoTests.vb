@@ -105,4 +105,19 @@ Public Class ContratoTests
         End Using
     End Sub
 
+    ' A contract of two lines, one of them annulled: its totals count the line in force alone.
+    <Fact>
+    Public Sub SusTotalesNoCuentanLasLineasAnuladas()
+        Using b As New Base
+            b.Sql("DELETE FROM ContratosCab")
+            b.Sql("DELETE FROM ContratosLin")
+            b.Sql("INSERT INTO ContratosCab (Contrato, Nombre, Estado, EsCompra) VALUES ('CA1', 'Suministro paleta', 'A', 0)")
+            Dim id = CInt(b.Valor("SELECT IdContrato FROM ContratosCab WHERE Contrato='CA1'"))
+            b.Sql("INSERT INTO ContratosLin (IdContrato, Linea, CodArticulo, ImporteEur) VALUES (" & id & ", 1, 'PAL1', 6000)")
+            b.Sql("INSERT INTO ContratosLin (IdContrato, Linea, CodArticulo, ImporteEur, FechaAnulacion) VALUES (" & id & ", 2, 'PAL2', 4000, '2027-01-10')")
+            Assert.True(b.Core.Empresa.Contratos.Calcular(id))
+            Assert.Equal("1|6000", b.Valor("SELECT CAST(NumLineas AS INT) || '|' || CAST(ImporteEur AS INT) FROM ContratosCab WHERE IdContrato=" & id))
+        End Using
+    End Sub
+
 End Class
