@@ -49,4 +49,25 @@ Public Class EtiquetaTests
         End Using
     End Sub
 
+    ' A label sent with its end-of-label mark as the last thing in the text is printed on the
+    ' workstation's printer.
+    <Fact>
+    Public Sub UnaEtiquetaQueAcabaEnSuMarcaDeFinSeImprime()
+        Using b As New Base
+            Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "etiq" & Guid.NewGuid.ToString("N"))
+            Dim etiquetadora As New EtiquetadoraTcp.Etiquetadora(0, carpeta)
+            Try
+                b.Sql("DELETE FROM TB_ETIQ_PUESTOS")
+                b.Sql("INSERT INTO TB_ETIQ_PUESTOS (Puesto, Numero, Descripcion, TIPO, Serie_Puerto, SERIE_CONF, CONEXION_SPA) VALUES ('001', 1, 'Línea', 'ZEBRA', '" & etiquetadora.Puerto & "', '127.0.0.1', 'T')")
+                Assert.True(b.Core.Utilidades.Etiquetado.ImprimeEtiqueta(__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Producto, "^XA^FD7002^FS^XZ{FinEtiqueta}"), String.Join(" / ", b.Dialogos.Vistos))
+                Base.Pausa(500)
+                Dim impresas = IO.Directory.GetFiles(carpeta)
+                Assert.Single(impresas)
+                Assert.Contains("^XA^FD7002^FS^XZ", IO.File.ReadAllText(impresas(0)))
+            Finally
+                etiquetadora.Parar()
+            End Try
+        End Using
+    End Sub
+
 End Class
