@@ -120,4 +120,26 @@ Public Class ContratoTests
         End Using
     End Sub
 
+    ' A sales contract that generates invoices: asking for its invoice makes the delivery note of
+    ' its line for its customer, on the date proposed.
+    <Fact>
+    Public Sub UnContratoDeFacturasGeneraElAlbaranDeSuFactura()
+        Using b As New Base
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='CLI'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, SERIE_ALBARAN) VALUES ('CLI', 'Clientes', 'A')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='C1'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('C1', 'Carnes Uno', 'CLI', 'A')")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='A1'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA) VALUES ('A1', 'Lomo', '')")
+            b.Sql("DELETE FROM ContratosCab")
+            b.Sql("DELETE FROM ContratosLin")
+            b.Sql("INSERT INTO ContratosCab (Contrato, Nombre, Estado, EsCompra, DocumentoGenerar, TipoTercero, CodTercero, CodCentro, Moneda) VALUES ('CF1', 'Lomo mensual', 'A', 0, 'Factura', 'CLI', 'C1', '', 'EUR')")
+            Dim id = CInt(b.Valor("SELECT IdContrato FROM ContratosCab WHERE Contrato='CF1'"))
+            b.Sql("INSERT INTO ContratosLin (IdContrato, Linea, CodArticulo, Concepto, CantidadDoc, PrecioMon, TipoPrecio, UdPrecio) VALUES (" & id & ", 1, 'A1', 'Lomo', 10, 5, 1, 'kg')")
+            b.Dialogos.Acciones("XF_Inputbox") = Sub(f) Base.Clic(Base.Ctl(f, "BAceptar"))
+            b.Core.Empresa.Contratos.GenerarFactura(id)
+            Assert.True("C1" = b.Valor("SELECT COD_TERCERO FROM " & b.Core.Empresa.Docs.TablaAlbVCab & " WHERE IdContrato=" & id), String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class
