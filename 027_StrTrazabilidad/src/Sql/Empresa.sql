@@ -1625,7 +1625,7 @@ CREATE TABLE MV_TiposClasifGrasa (
 );
 
 CREATE TABLE PERSONAL (
-    Cod_Pesonal varchar(5) NOT NULL,
+    Cod_Pesonal varchar(5),
     Nombre varchar(100),
     UsuarioCrea varchar(20),
     FechaCrea datetime,
