@@ -426,11 +426,10 @@ Partial Class FDocs
     Try
       Dim z_Config As DrameZa.ControlImpresion.ConfiguracionImpresion = Nothing
       If _PSettings IsNot Nothing Then z_Config.Impresora = _PSettings.PrinterName
-      Dim z_Procesados As New System.Collections.Generic.List(Of Integer)
+      Dim z_Procesados As New System.Collections.Generic.HashSet(Of Integer)
       For i As Integer = 0 To Me.StrGr.StrGr.SelectedRows.Count - 1
         Dim z_Id As Integer = Me.StrGr.ValorI(0, Me.StrGr.StrGr.SelectedRows(i).Index)
-        If z_Id <> 0 AndAlso Not z_Procesados.Contains(z_Id) Then
-          z_Procesados.Add(z_Id)
+        If z_Id <> 0 AndAlso z_Procesados.Add(z_Id) Then
           StrTrazabilidad.StrT.Doc.Imprimir(z_TipoDoc, z_Id, z_Config)
         End If
       Next
@@ -586,12 +585,11 @@ Partial Class FDocs
       Dim z_Anulados As Integer = 0
       Dim z_MalAnulados As Integer = 0
       Dim z_Error As String = ""
-      Dim z_Procesados As New System.Collections.Generic.List(Of Integer)
+      Dim z_Procesados As New System.Collections.Generic.HashSet(Of Integer)
 
       For i As Integer = 0 To Me.StrGr.StrGr.SelectedRows.Count - 1
         Dim z_Id As Integer = Me.StrGr.ValorI(0, Me.StrGr.StrGr.SelectedRows(i).Index)
-        If z_Id <> 0 AndAlso Not z_Procesados.Contains(z_Id) Then
-          z_Procesados.Add(z_Id)
+        If z_Id <> 0 AndAlso z_Procesados.Add(z_Id) Then
           ' z_Error is shared by all calls in the loop.
           If StrTrazabilidad.StrT.Doc.Anular(z_Id, Me.z_TipoDoc, z_Error) Then
             z_Anulados += 1
@@ -624,11 +622,10 @@ Partial Class FDocs
       Dim z_MalBorrados As Integer = 0
 
       ' Rows whose Id is 0 are skipped and not counted as failures.
-      Dim z_Procesados As New System.Collections.Generic.List(Of Integer)
+      Dim z_Procesados As New System.Collections.Generic.HashSet(Of Integer)
       For i As Integer = 0 To Me.StrGr.StrGr.SelectedRows.Count - 1
         Dim z_Id As Integer = Me.StrGr.ValorI(0, Me.StrGr.StrGr.SelectedRows(i).Index)
-        If z_Id <> 0 AndAlso Not z_Procesados.Contains(z_Id) Then
-          z_Procesados.Add(z_Id)
+        If z_Id <> 0 AndAlso z_Procesados.Add(z_Id) Then
           If StrTrazabilidad.StrT.Doc.Borrar(z_Id, Me.z_TipoDoc) Then
             z_Borrados += 1
           Else
