@@ -229,22 +229,12 @@ Partial Public Class Doc
             ''' Returns 0 for an empty code, for a box with no movements, and after an error.
             ''' </summary>
             Public Shared Function DimeSaldo(ByRef Caja As String) As Double
-                Dim sSql As String
-                Dim RsAux As Object()
+                Dim Saldo As Double
 
                 Try
                     If Caja = "" Then Exit Function
 
-                    ' The balance comes from the row with the latest FECHA. If several rows share
-                    ' that FECHA, which one is read is left to the database.
-                    sSql = "SELECT SALDO FROM TB_MOVIMIENTOS_CAJA WHERE COD_CAJA=" & _Sesion.Db.SQL.PonComillas(Caja) & " ORDER BY FECHA DESC"
-
-                    RsAux = _Sesion.Db.DimeValorCampos(sSql)
-                    If RsAux Is Nothing Then
-                        Return 0
-                    Else
-                        Return _Sesion.Db.A_Double(RsAux(0))
-                    End If
+                    If LeerSaldo(Caja, Saldo) Then Return Saldo
 
                 Catch ex As Exception
                     SW.Util.MostrarError(ex)
@@ -252,7 +242,8 @@ Partial Public Class Doc
 
             End Function
 
-            ' Same query as DimeSaldo, but a failed query returns False instead of a balance of 0.
+            ' The balance comes from the row with the latest FECHA. If several rows share that
+            ' FECHA, which one is read is left to the database. A failed query returns False.
             Private Shared Function LeerSaldo(ByVal Caja As String, ByRef Saldo As Double) As Boolean
                 Dim Dt As DataTable = _Sesion.Db.DataTable("SELECT SALDO FROM TB_MOVIMIENTOS_CAJA WHERE COD_CAJA=" & _Sesion.Db.SQL.PonComillas(Caja) & " ORDER BY FECHA DESC")
                 If Dt Is Nothing Then Return False
