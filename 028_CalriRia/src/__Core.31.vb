@@ -212,7 +212,7 @@ Partial Public Class __Core
                     Dim codArticulo As String
                     Dim TipoPr As Integer
                     Dim cantBase As Double
-                    vCampos = _DB.DimeValorCampos("SELECT " & sCampos & " FROM " & tablaDatos & " WHERE ID=" & _DB.SQL.PonComillas(Id))
+                    vCampos = DimeDatarow(Id, sCampos, tablaDatos)?.ItemArray
                     If vCampos Is Nothing Then
                         ' Nothing converts to False in this Boolean function.
                         MsgBox("No encontrado " + Id) : Return Nothing
