@@ -121,12 +121,10 @@ Partial Public Class __Core
 							If Dt Is Nothing OrElse Dt.Rows.Count = 0 Then
 								RespError = "La agrupación no tiene elementos: " & Id
 							Else
-								Dim c As Integer = 0
 								For Each R As DataRow In Dt.Rows
 									Dim IdDetalle As String = R(0).ToString
 									' Elements pass True for incrementarUnPalet until one is dispatched,
 									' so the whole group adds the pallet to the line once.
-									c += 1
 									Dim Cab As Boolean = False
 									If NumOk = 0 Then Cab = True
 									' Failed elements are logged and skipped. RespError is shared,
