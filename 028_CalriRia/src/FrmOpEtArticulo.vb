@@ -200,8 +200,4 @@ Public Class FrmOpEtArticulo
         Me.RellenaListaDespiece()
     End Sub
 
-    Private Sub LListaDespiece_SelectedIndexChanged(eventSender As System.Object, eventArgs As System.EventArgs) Handles LListaDespiece.SelectedIndexChanged
-        ' Selecting a component does not change the list contents.
-    End Sub
-
 End Class
