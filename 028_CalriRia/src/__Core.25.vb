@@ -56,8 +56,8 @@ Partial Public Class __Core
                         Dim cajasVacias As Integer = 0
                         ' This filter has the GROUP BY columns except NombreArticulo, so it
                         ' matches the rows of this group. It also requires Provisional and no
-                        ' FechaAnulacion, so pallets
-                        ' already annulled or set to Pendiente drop out of later queries.
+                        ' FechaAnulacion, so pallets already annulled or set to Pendiente drop out of
+                        ' later queries.
                         Dim condi As String = "IdGeneracion=" & idGeneracion
                         condi &= " AND CodArticulo=" & codArticulo.SQL_EntreComillas("'")
                         condi &= " AND OrdenProd=" & op.SQL_EntreComillas("'")
