@@ -454,9 +454,10 @@ Public Class ProduccionTests
                                                   Base027.Clic(Base027.Ctl(g, "TSB_Seleccionar"))
                                               End Sub
             Dim registrar As Action(Of Form) = Nothing
+            Dim esperas As Integer = 0
             registrar = Sub(i)
-                            ' Caught while its Load still has the picker open: later then.
-                            If Ctrl(i, "LIncidencia").Text = "" AndAlso Base027.Abierto("FGrDatos") IsNot Nothing Then b.Dialogos.Acciones("FrmIncidencia") = registrar : Return
+                            ' Caught before its Load has the incidence picked: later then, for a few seconds at most.
+                            If Ctrl(i, "LIncidencia").Text = "" AndAlso esperas < 50 Then esperas += 1 : b.Dialogos.Acciones("FrmIncidencia") = registrar : Return
                             Ctrl(i, "TValor").Text = "2"
                             Base027.Clic(Base027.Ctl(i, "BAceptar"))
                             If Not i.IsDisposed Then i.Close()
