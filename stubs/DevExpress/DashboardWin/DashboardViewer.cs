@@ -1,4 +1,4 @@
-// Stand-in for DevExpress.DashboardWin.DashboardViewer (added for 016 ZalsaNia): the data of the
+// Stand-in for DevExpress.DashboardWin.DashboardViewer (used by 016 ZalsaNia): the data of the
 // dashboard's SQL data sources, kept when a layout is read. Each item bound to a data source (DataSource, DataMember) shows the
 // rows of that query as a grid under the list of items. A data source is
 //   <SqlDataSource ComponentName="ds"><Connection ConnectionString="server=.;database=Empresa1" />

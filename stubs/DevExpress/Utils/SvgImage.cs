@@ -1,4 +1,4 @@
-// Stand-in for DevExpress.Utils.Svg, added for 023 (StrAuth): an SVG image read from the bytes a .resx holds.
+// Stand-in for DevExpress.Utils.Svg, used by 023 (StrAuth): an SVG image read from the bytes a .resx holds.
 using System;
 using System.ComponentModel;
 using System.Globalization;

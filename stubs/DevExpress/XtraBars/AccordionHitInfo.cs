@@ -1,4 +1,4 @@
-// Stand-in for DevExpress.XtraBars.Navigation, added for 023 (StrAuth): the accordion's hit test (which element lies under a point).
+// Stand-in for DevExpress.XtraBars.Navigation, used by 023 (StrAuth): the accordion's hit test (which element lies under a point).
 using System.Drawing;
 
 namespace DevExpress.XtraBars.Navigation

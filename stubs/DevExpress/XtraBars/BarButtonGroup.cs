@@ -1,4 +1,4 @@
-// Stand-in for DevExpress.XtraBars, added for 008 (NorsaNiaExe): a ribbon group of buttons, shown as a
+// Stand-in for DevExpress.XtraBars, used by 008 (NorsaNiaExe): a ribbon group of buttons, shown as a
 // drop-down of its links like the other container items; a popup container made in a designer's container.
 using System.ComponentModel;
 

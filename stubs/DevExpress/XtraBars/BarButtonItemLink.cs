@@ -1,4 +1,4 @@
-// Stand-in for DevExpress.XtraBars, added for 023 (StrAuth): the link of a button item, as the ribbon groups hand it out.
+// Stand-in for DevExpress.XtraBars, used by 023 (StrAuth): the link of a button item, as the ribbon groups hand it out.
 namespace DevExpress.XtraBars
 {
     public partial class BarButtonItemLink : BarItemLink

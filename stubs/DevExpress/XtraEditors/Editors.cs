@@ -1,4 +1,4 @@
-// Stand-in for DevExpress members added for 024 (ValroLio): the popup editors' BeforePopup event,
+// Stand-in for DevExpress members used by 024 (ValroLio): the popup editors' BeforePopup event,
 // the date mask's SpinWithCarry (also under DevExpress.Data.Mask.Internal, where the time screens
 // name it), and the accordion's ChildLevelIndent (a stored value).
 using System;

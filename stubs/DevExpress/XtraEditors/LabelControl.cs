@@ -1,4 +1,4 @@
-// Added for 013_DocusOCR (SplashScreenOCR sets LabelControl.BorderStyle = BorderStyles.NoBorder): the label's
+// Used by 013_DocusOCR (SplashScreenOCR sets LabelControl.BorderStyle = BorderStyles.NoBorder): the label's
 // border style is a stored look of DevExpress's kind, not the Windows Forms border (NoBorder would become FixedSingle).
 namespace DevExpress.XtraEditors
 {

@@ -1,4 +1,4 @@
-// DevExpress stand-in, added for 027: a grid's embedded navigator is a control (a flyout panel is placed over it).
+// DevExpress stand-in, used by 027: a grid's embedded navigator is a control (a flyout panel is placed over it).
 using System.Windows.Forms;
 
 namespace DevExpress.XtraGrid

@@ -1,4 +1,4 @@
-// Added for 025_DrameZa (report bar code objects, FORMATO EAN13 / EAN8 / Code39): the generators of those
+// Used by 025_DrameZa (report bar code objects, FORMATO EAN13 / EAN8 / Code39): the generators of those
 // symbologies in the DevExpress stand-in. Each gives the bar and space widths (in modules) of its text.
 using System;
 using System.Collections.Generic;

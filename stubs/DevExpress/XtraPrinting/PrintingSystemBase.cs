@@ -1,4 +1,4 @@
-// Added for 025_DrameZa (FEstadoImpresion reads CType(PS, PrintingSystemBase).PageMargins): the base view of a
+// Used by 025_DrameZa (FEstadoImpresion reads CType(PS, PrintingSystemBase).PageMargins): the base view of a
 // printing system, reached from a PrintingSystem by conversion, with the margins of its page settings.
 using System.Drawing.Printing;
 

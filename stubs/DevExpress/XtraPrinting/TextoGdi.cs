@@ -1,4 +1,4 @@
-// Added for 025_DrameZa (reports laid out in millimetres): text of the bricks drawn in device pixels. libgdiplus (Mono's
+// Used by 025_DrameZa (reports laid out in millimetres): text of the bricks drawn in device pixels. libgdiplus (Mono's
 // System.Drawing) places text in pixels whatever the Graphics' PageUnit, and draws nothing for a layout rectangle, so a
 // report in millimetres lost its texts. The rectangle is taken to the device (through the world transform and the page unit) and the text
 // drawn there; fonts keep their size in points. Texts are measured in pixels too. The widths of glyphs vary with their size

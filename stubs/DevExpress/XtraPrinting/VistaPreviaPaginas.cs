@@ -1,4 +1,4 @@
-// Added for 025_DrameZa (report preview with no printer installed): Mono's print preview needs a valid printer, so
+// Used by 025_DrameZa (report preview with no printer installed): Mono's print preview needs a valid printer, so
 // without one the preview window shows the pages of the document as pictures, one under the other (Escape closes it).
 using System;
 using System.Drawing;
