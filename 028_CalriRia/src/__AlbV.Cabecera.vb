@@ -11,9 +11,9 @@ Partial Public Class __Core
 			Partial Public Class __AlbV
 				Inherits NorsaNia.__Maestro
 
-				Private ee As Boolean
-				Private ed As Boolean
-				Private ef As Boolean
+				Private _configuracionLeida As Boolean
+				Private _comprobarRiesgo As Boolean
+				Private _hayPromociones As Boolean
 
 				Public Function GrabarCabecera( _
 				ByVal Accion_VD As String, _
@@ -77,10 +77,10 @@ Partial Public Class __Core
 						If delegacion = "" Then delegacion = _core.Sistema.Empresa.Delegacion
 
 						' Lectura configuracion
-						If Not ee Then
-							ed = _core.ParametroConfiguracion("RiesgoComprPedido").A_Integer
-							ef = _core.ParametroConfiguracion("AlbVHayPromociones").A_Integer
-							ee = True
+						If Not _configuracionLeida Then
+							_comprobarRiesgo = _core.ParametroConfiguracion("RiesgoComprPedido").A_Integer
+							_hayPromociones = _core.ParametroConfiguracion("AlbVHayPromociones").A_Integer
+							_configuracionLeida = True
 						End If
 
 						' A value passed in by the caller is kept. Otherwise it comes from the
@@ -235,7 +235,7 @@ Partial Public Class __Core
 						' allows it and RiesgoComprPedido is on.
 						If noComprobarRiesgo Then
 						Else
-							If ed Then
+							If _comprobarRiesgo Then
 								_core.Empresa.Clientes.ComprobarRiesgoCliente( _
 								CodCliente, _
 								False, _
