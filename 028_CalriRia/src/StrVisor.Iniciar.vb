@@ -89,19 +89,19 @@ Partial Public Class StrVisor
 
     Private Function IniciarBasculas(core As __Core) As Boolean
         Try
-            ' Once a scale has loaded, later calls do nothing. A failed load leaves m False, so
-            ' the next call tries again.
-            If m Then Return True
-            m = core.Utilidades.Basculas.CargarBasculaActual(CoBasculas, LTara, TPesoBrutoVisor, Nothing, Nothing, _TimerPeso, BPeso, LPesoRecibido, Nothing)
-            Dim milisegundosISAUX = core.ParametroConfiguracion("IntervaloVisor_ms").A_Integer
+            ' Once a scale has loaded, later calls do nothing. A failed load leaves _basculasCargadas
+            ' False, so the next call tries again.
+            If _basculasCargadas Then Return True
+            _basculasCargadas = core.Utilidades.Basculas.CargarBasculaActual(CoBasculas, LTara, TPesoBrutoVisor, Nothing, Nothing, _TimerPeso, BPeso, LPesoRecibido, Nothing)
+            Dim intervaloMs = core.ParametroConfiguracion("IntervaloVisor_ms").A_Integer
             ' Polling only starts with at least one scale and a positive interval. Otherwise the
             ' timer stays stopped.
-            If (core.Utilidades.Basculas.NumeroBasculas > 0) And (milisegundosISAUX > 0) Then
-                _TimerPeso.Interval = milisegundosISAUX
+            If (core.Utilidades.Basculas.NumeroBasculas > 0) And (intervaloMs > 0) Then
+                _TimerPeso.Interval = intervaloMs
                 _TimerPeso.Start()
             End If
 
-            Return m
+            Return _basculasCargadas
         Catch ex As Exception
             MostrarError(ex)
             Return False
@@ -669,9 +669,9 @@ Partial Public Class StrVisor
             Dim resultado As String = _TimerPeso.Interval.ToString()
             If StrInputBox("Recoger el peso cada X milisegundos. X=", resultado, True, , , , , True) Then
                 ' Negative values become 0, which leaves polling stopped.
-                Dim milisegundosISAUX = Math.Max(resultado.A_Integer, 0)
-                If milisegundosISAUX > 0 Then
-                    _TimerPeso.Interval = milisegundosISAUX
+                Dim intervaloMs = Math.Max(resultado.A_Integer, 0)
+                If intervaloMs > 0 Then
+                    _TimerPeso.Interval = intervaloMs
                     _TimerPeso.Start()
                 End If
             End If

@@ -85,7 +85,7 @@ Partial Public Class StrVisor
     ''' <summary>
     ''' True once the scales have loaded (IniciarBasculas).
     ''' </summary>
-    Private m As Boolean
+    Private _basculasCargadas As Boolean
 
 
 #End Region
