@@ -160,8 +160,8 @@ Partial Public Class __Core
                                     If formato.Length > 1 Then ' Hay algo mas que las ""
                                         ' Quotes are stripped only when both the first and the
                                         ' last character are quotes.
-                                        If formato.Substring(0, 1) = """" AndAlso formato.Substring(CInt(formato.Length) - 1) = """" Then
-                                            formato = formato.Substring(1, CInt(formato.Length) - 2) ' Quito las ""
+                                        If formato.Substring(0, 1) = """" AndAlso formato.Substring(formato.Length - 1) = """" Then
+                                            formato = formato.Substring(1, formato.Length - 2) ' Quito las ""
                                         End If
                                     End If
                                 End If
@@ -484,25 +484,25 @@ Partial Public Class __Core
             Public Function ReemplazarVariablesArtTercero(formatoEti As String, codArticulo As String, codTercero As String, Optional codCentro As String = "") As String
                 Try
                     If InStr(formatoEti, "{ArtTercero:") > 0 Then
-                        Dim draper As DataRow
+                        Dim drArtTercero As DataRow
                         Dim where As String = "COD_TERCERO=" & _core.dbE.SQL.PonComillas(codTercero) & " AND COD_ARTICULO=" & _core.dbE.SQL.PonComillas(codArticulo)
-                        draper = _core.Empresa.ArticulosTercero.DataRow_C(where)
+                        drArtTercero = _core.Empresa.ArticulosTercero.DataRow_C(where)
                         ' With no row these placeholders are cleared rather than left in the text.
-                        If draper Is Nothing Then
+                        If drArtTercero Is Nothing Then
                             formatoEti = ReemplazarVariablesDataRow(formatoEti, "ArtTercero", Nothing)
                         Else
-                            formatoEti = ReemplazarVariablesDataRow(formatoEti, "ArtTercero", draper)
+                            formatoEti = ReemplazarVariablesDataRow(formatoEti, "ArtTercero", drArtTercero)
                         End If
                     End If
 
                     If InStr(formatoEti, "{ArtCentro:") > 0 Then
-                        Dim draper As DataRow
+                        Dim drArtCentro As DataRow
                         Dim where As String = "COD_TERCERO=" & _core.dbE.SQL.PonComillas(codTercero) & " AND COD_CENTRO=" & _core.dbE.SQL.PonComillas(codCentro) & " AND COD_ARTICULO=" & _core.dbE.SQL.PonComillas(codArticulo)
-                        draper = _core.Empresa.ArticulosCentro.DataRow_C(where)
-                        If draper Is Nothing Then
+                        drArtCentro = _core.Empresa.ArticulosCentro.DataRow_C(where)
+                        If drArtCentro Is Nothing Then
                             formatoEti = ReemplazarVariablesDataRow(formatoEti, "ArtCentro", Nothing)
                         Else
-                            formatoEti = ReemplazarVariablesDataRow(formatoEti, "ArtCentro", draper)
+                            formatoEti = ReemplazarVariablesDataRow(formatoEti, "ArtCentro", drArtCentro)
                         End If
                     End If
 
