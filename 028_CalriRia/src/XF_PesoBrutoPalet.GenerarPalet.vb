@@ -364,10 +364,10 @@ Partial Public Class XF_PesoBrutoPalet
 
                         ' Dates are whatever the form holds, and LeerParte updates them only when
                         ' a part is found. An empty result means the item is not counted.
-                        Dim SSCCCionNuevo As String = _core.Empresa.ProduccionElementos.Nuevo_PT(Reg, FechaProd, Me.FechaEnvasado, iLote2, lote2Salida, iEstado, , , campos, valores)
-                        If SSCCCionNuevo <> "" Then
-                            If Me.BtipoCaja.Text = "" Then Me.BtipoCaja.Text = _core.Empresa.ProduccionElementos.ValorCampo_s(SSCCCionNuevo, "TipoCaja")
-                            If Me.BTipoPalet.Text = "" Then Me.BTipoPalet.Text = _core.Empresa.ProduccionElementos.ValorCampo_s(SSCCCionNuevo, "TipoPalet")
+                        Dim idNuevo As String = _core.Empresa.ProduccionElementos.Nuevo_PT(Reg, FechaProd, Me.FechaEnvasado, iLote2, lote2Salida, iEstado, , , campos, valores)
+                        If idNuevo <> "" Then
+                            If Me.BtipoCaja.Text = "" Then Me.BtipoCaja.Text = _core.Empresa.ProduccionElementos.ValorCampo_s(idNuevo, "TipoCaja")
+                            If Me.BTipoPalet.Text = "" Then Me.BTipoPalet.Text = _core.Empresa.ProduccionElementos.ValorCampo_s(idNuevo, "TipoPalet")
                             cont = cont + 1
                         End If
                     Else

@@ -76,7 +76,7 @@ Partial Public Class XF_PesoBrutoPalet
                 Dim regUdsPieza As Integer = _core.dbE.A_Integer(r("Uds"))
                 Dim regTaraPieza As Double = _core.dbE.A_Double(r("Tara_Bqta"))
                 Dim regUdsCaja As Integer = _core.dbE.A_Integer(r("UDS_CAJA"))
-                Dim regTipoRegsitro As String = r("TipoRegistro").ToString
+                Dim regTipoRegistro As String = r("TipoRegistro").ToString
                 Dim regNumPalets As Integer = _core.dbE.A_Integer(r("NumPalets"))
                 Dim regTaraPalets As Decimal = _core.dbE.A_Decimal(r("TaraPalets"))
                 Dim regNumCajas As Integer = _core.dbE.A_Integer(r("NumCajas"))
@@ -84,7 +84,7 @@ Partial Public Class XF_PesoBrutoPalet
                 Dim regNumUnidades As Integer = _core.dbE.A_Integer(r("NumUnidades"))
                 Dim regTaraUnidades As Decimal = _core.dbE.A_Decimal(r("TaraUnidades"))
 
-                If regTipoRegsitro = "CJ" Then
+                If regTipoRegistro = "CJ" Then
                     regNumCajas = 1
                     taraCaja = taraTotal
                     regTaraCajas = taraTotal
@@ -102,7 +102,7 @@ Partial Public Class XF_PesoBrutoPalet
                         LTipoPalet.Text = "Palet MULTILOTE (agrupación cajas)"
                     End If
 
-                ElseIf regTipoRegsitro = "PL" And registros = 1 Then
+                ElseIf regTipoRegistro = "PL" And registros = 1 Then
                     regNumCajas = regUdsPieza
                     regUdsPieza = regUdsPieza * regUdsCaja
                     If regTaraCajas = 0 AndAlso taraTotal <> 0 Then
@@ -165,7 +165,7 @@ Partial Public Class XF_PesoBrutoPalet
                     ' taken for this case.
                     TPesoBruto.Text = Format(taraTotal + neto, FormatoPeso)
 
-                ElseIf regTipoRegsitro = "PL" Then
+                ElseIf regTipoRegistro = "PL" Then
                     ' In a pallet with several records, a PL record's whole tare counts as box
                     ' tare. With zero boxes, the total is used as the per-box tare.
                     regNumCajas = regUdsPieza
@@ -182,7 +182,7 @@ Partial Public Class XF_PesoBrutoPalet
                     End If
                 Else
                     ' An unknown record type still counts as at least one box.
-                    SW.Util.DarMensaje("Tipo registro:" & regTipoRegsitro)
+                    SW.Util.DarMensaje("Tipo registro:" & regTipoRegistro)
                     If regNumCajas = 0 Then regNumCajas = 1
                     If calcularTipoPalet And numRegistros = 1 Then
                         _tipoPalet = TiposPalet.Multilote

@@ -358,7 +358,7 @@ Partial Public Class __Core
                     Dim bOK As Boolean = False
                     Dim DocTipo As String = ""
                     Try
-                        Dim Su As String
+                        Dim wherePedido As String
                         With _core.Empresa.Docs
 
                             ' The document type must be read before anything is deleted. Once the
@@ -383,7 +383,7 @@ Partial Public Class __Core
                                 _core.Conexion.Eventos_P.EjecutarEvento("Doc_" & DocTipo, "BorrarAntes", oRowAlbV)
                             End If
 
-                            Su = " WHERE COD_PEDIDO=" & _DB.SQL.PonComillas(codPedido)
+                            wherePedido = " WHERE COD_PEDIDO=" & _DB.SQL.PonComillas(codPedido)
 
                             ' The transaction starts only after the "BorrarAntes" event has run.
                             ' Everything from here down to the header delete is committed or
@@ -396,14 +396,14 @@ Partial Public Class __Core
                             ' Child tables are deleted before the header, and their results are
                             ' not checked. Only the header delete decides whether bOK becomes
                             ' True.
-                            _DB.EjecutarSql("DELETE FROM " & .TablaAlbVRes & Su, False)
+                            _DB.EjecutarSql("DELETE FROM " & .TablaAlbVRes & wherePedido, False)
 
-                            _DB.EjecutarSql("DELETE FROM TB_INCIDENCIAS" & Su, False)
+                            _DB.EjecutarSql("DELETE FROM TB_INCIDENCIAS" & wherePedido, False)
                             Lineas.BorrarLineas(codPedido)
 
                             BorrarEnvases(codPedido)
 
-                            If _DB.EjecutarSql("DELETE FROM " & .TablaAlbVCab & Su, False) Then
+                            If _DB.EjecutarSql("DELETE FROM " & .TablaAlbVCab & wherePedido, False) Then
                                 _core.Conexion.Log.Registrar(DocTipo, codPedido, "Borrar", _core.Identificacion.Usuario.Codigo, "")
 
                                 bOK = True

@@ -178,7 +178,7 @@ Partial Public Class frmContrato
 
             Dim idTipo As Integer
             Dim tipoTercero As String
-            Dim tercerio As String
+            Dim codTercero As String
 
             Dim moneda As String
             Dim modo As String
@@ -301,8 +301,8 @@ Partial Public Class frmContrato
                 tipoTercero = dr("TipoTercero").ToString
                 If tipoTercero <> "" Then SL_TipoTercero.EditValue = tipoTercero
 
-                tercerio = dr("CodTercero").ToString
-                If tercerio <> "" Then SL_Tercero.EditValue = tercerio
+                codTercero = dr("CodTercero").ToString
+                If codTercero <> "" Then SL_Tercero.EditValue = codTercero
 
                 modo = dr("CodCentro").ToString
                 If modo <> "" Then SL_Centro.EditValue = modo
