@@ -398,8 +398,7 @@ Partial Public Class FrmOpLector
     Private Function AsignarMarca(ByVal Id As String) As Boolean
         Try
             If Me.TMarca.Visible AndAlso Me.TMarca.Text <> "" Then
-                Dim r As Boolean = _core.Empresa.ProduccionElementos.ActualizarMarca(Id, Me.TMarca.Text)
-                Return r
+                Return _core.Empresa.ProduccionElementos.ActualizarMarca(Id, Me.TMarca.Text)
             End If
 
             Return True
