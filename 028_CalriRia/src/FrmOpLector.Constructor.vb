@@ -20,7 +20,7 @@ Partial Public Class FrmOpLector
         LOperacion.Text = ""
     End Sub
 
-    Private Sub FExpedicionesLector_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FrmOpLector_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Stops the timer so no further tick runs while the form closes.
             Timer1.Stop()
@@ -29,7 +29,7 @@ Partial Public Class FrmOpLector
             SW.Util.MostrarError(ex, "")
         End Try
     End Sub
-    Private Sub FExpedicionesLector_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmOpLector_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
 
             Select Case e.KeyCode

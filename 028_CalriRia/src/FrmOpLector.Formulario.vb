@@ -8,7 +8,7 @@ Partial Public Class FrmOpLector
 #Region "Formularios"
 
 
-    Private Sub FExpedicionesLector_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmOpLector_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             _Eventos = New SW.Form.__Eventos
             _Eventos.Enter_SelectAll(Me)

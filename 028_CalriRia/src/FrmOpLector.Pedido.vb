@@ -211,7 +211,7 @@ Partial Public Class FrmOpLector
     ''' added by Lista_NuevoElemento, are painted red on salmon, and all others black on green. An
     ''' invalid e.Index throws and is ignored.
     ''' </summary>
-    Private Sub ListBox1_DrawItem(sender As Object, e As DrawItemEventArgs) Handles LId.DrawItem
+    Private Sub LId_DrawItem(sender As Object, e As DrawItemEventArgs) Handles LId.DrawItem
         Try
             e.DrawBackground()
             Dim brush As System.Drawing.Brush
@@ -431,7 +431,7 @@ Partial Public Class FrmOpLector
 #End Region
 
 
-    Private Sub FExpedicionesLector_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub FrmOpLector_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
             _formActivado = True
         Catch
