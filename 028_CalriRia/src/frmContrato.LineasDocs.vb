@@ -558,7 +558,7 @@ Partial Public Class frmContrato
     ''' Tracking and renewal tabs are filled only when selected, and again on every selection.
     ''' Errors here are ignored.
     ''' </summary>
-    Private Sub XtraTabControl1_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles XtraTabC.SelectedPageChanged
+    Private Sub XtraTabC_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles XtraTabC.SelectedPageChanged
         Try
             If XtraTabC.SelectedTabPage Is XtraTabPageSeguimiento Then
                 RellenaNumDocs()
