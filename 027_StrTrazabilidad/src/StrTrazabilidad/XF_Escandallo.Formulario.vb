@@ -18,7 +18,7 @@ Partial Public Class XF_Escandallo
         Try
 
             Select Case e.KeyCode
-                Case 116 ' F5
+                Case Keys.F5
                     RehacerLista()
             End Select
         Catch ex As Exception
