@@ -36,26 +36,26 @@ Partial Public Class XF_Escandallo
 
             If Me.ChUsarFechaDeCreacionProducto.Checked Then
                 If IsDate(Me.GrFecha.FechaDesde) Then
-                    FechaCreaIni = CStr(Me.GrFecha.FechaDesde)
+                    FechaCreaIni = Me.GrFecha.FechaDesde
                 Else
                     FechaCreaIni = ""
                 End If
 
                 If IsDate(Me.GrFecha.FechaHasta) Then
-                    FechaCreaFin = CStr(Me.GrFecha.FechaHasta)
+                    FechaCreaFin = Me.GrFecha.FechaHasta
                 Else
                     FechaCreaFin = ""
                 End If
 
             Else
                 If IsDate(Me.GrFecha.FechaDesde) Then
-                    FechaIni = CStr(Me.GrFecha.FechaDesde)
+                    FechaIni = Me.GrFecha.FechaDesde
                 Else
                     FechaIni = ""
                 End If
 
                 If IsDate(Me.GrFecha.FechaHasta) Then
-                    FechaFin = CStr(Me.GrFecha.FechaHasta)
+                    FechaFin = Me.GrFecha.FechaHasta
                 Else
                     FechaFin = ""
                 End If
