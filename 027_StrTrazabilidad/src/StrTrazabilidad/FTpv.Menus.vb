@@ -189,7 +189,7 @@ Partial Public Class FTpv
         TicketNuevo()
     End Sub
 
-    Private Sub OCobro_0_CheckedChanged(sender As Object, e As EventArgs) Handles RaTarjeta.CheckedChanged, RaContado.CheckedChanged
+    Private Sub RaCobro_CheckedChanged(sender As Object, e As EventArgs) Handles RaTarjeta.CheckedChanged, RaContado.CheckedChanged
         Try
             ' Both frames are hidden first, so any option other than cash or card leaves both
             ' hidden.
@@ -207,7 +207,7 @@ Partial Public Class FTpv
         End Try
     End Sub
 
-    Private Sub OCobro_0_KeyDown(sender As Object, e As KeyEventArgs) Handles RaTarjeta.KeyDown,
+    Private Sub RaCobro_KeyDown(sender As Object, e As KeyEventArgs) Handles RaTarjeta.KeyDown,
         RaContado.KeyDown
 
         Try
