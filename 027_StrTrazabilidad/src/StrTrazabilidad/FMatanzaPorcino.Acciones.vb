@@ -223,7 +223,7 @@ Partial Public Class FMatanzaPorcino
         End Try
     End Sub
 
-    Private Sub BEditar_0_Click(sender As Object, e As EventArgs) Handles BEditar.Click
+    Private Sub BEditar_Click(sender As Object, e As EventArgs) Handles BEditar.Click
         Try
             Dim dv As DataRow = _StrGrid.FilaActual
             If Not (dv Is Nothing) Then
