@@ -253,7 +253,7 @@ Partial Public Class FAlbVComparativos
         End Try
 
     End Sub
-    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabC.SelectedIndexChanged
+    Private Sub TabC_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabC.SelectedIndexChanged
         Try
             Select Case TabC.SelectedIndex
                 Case 0

@@ -156,20 +156,20 @@ Partial Public Class FAlbVComparativos
     Private Sub TFecha_0_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TFecha_0.KeyDown, TFecha_1.KeyDown, TFecha_2.KeyDown, TFecha_3.KeyDown
         SW.Form.Control.Text.UsarFlechasParaFecha(CType(sender, TextBox), e.KeyCode)
     End Sub
-    Private Sub BAgente_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAgente.Click
+    Private Sub BAgente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAgente.Click
         Call _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente, True)
     End Sub
 
 
-    Private Sub BAgente_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAgente2.Click
+    Private Sub BAgente2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAgente2.Click
         Call _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente2, True)
     End Sub
 
-    Private Sub BAgente_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAgente3.Click
+    Private Sub BAgente3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAgente3.Click
         Call _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TAgente3, True)
     End Sub
 
-    Private Sub BAgente_3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BComercialInterno.Click
+    Private Sub BComercialInterno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BComercialInterno.Click
         Call _ST.Core.Empresa.Personal.WinPantallaSeleccionarAgente(TComercialInterno, True)
     End Sub
     Private Sub TSB_Imprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Imprimir.Click
