@@ -19,7 +19,7 @@ Partial Public Class XF_Expediciones
         End Try
     End Sub
 
-    Private Sub XF_ExpedicionCYE_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub XF_Expediciones_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F5 : Rellenar()
@@ -29,7 +29,7 @@ Partial Public Class XF_Expediciones
         End Try
     End Sub
 
-    Private Sub XF_ExpedicionCYE_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub XF_Expediciones_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Form.Control.Text.EventoUsarFlechaParaFecha(TFecha)
             Form.__Eventos.ColocarEventosSeleccionarF12(TFecha)
@@ -295,7 +295,7 @@ Partial Public Class XF_Expediciones
     ''' <summary>
     ''' Grids are created lazily, so each one is checked for Nothing before it is emptied.
     ''' </summary>
-    Private Sub XF_Expedicion_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub XF_Expediciones_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
 
             If Not _StrGridExpLinPed Is Nothing Then _StrGridExpLinPed.VaciarLista()
