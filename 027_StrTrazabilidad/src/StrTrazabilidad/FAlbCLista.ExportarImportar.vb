@@ -220,7 +220,7 @@ Partial Class FAlbCLista
     End Sub
 
 
-    Private Sub XtraTabControl1_TabIndexChanged(sender As Object, e As EventArgs) Handles XtraTabControl1.SelectedPageChanged
+    Private Sub XtraTabControl1_SelectedPageChanged(sender As Object, e As EventArgs) Handles XtraTabControl1.SelectedPageChanged
         Try
             Select Case XtraTabControl1.SelectedTabPageIndex
                 Case 0

@@ -153,7 +153,7 @@ Partial Friend Class FAlbCLista
     ''' <summary>
     ''' The picker offers only articles with CH_RECEPCION=1.
     ''' </summary>
-    Private Sub BArtic_Click(sender As Object, e As EventArgs) Handles BCodArt.Click
+    Private Sub BCodArt_Click(sender As Object, e As EventArgs) Handles BCodArt.Click
         Datos.Articulos.Seleccionar(TCodArt, True, "CH_RECEPCION=1", "", False, "COD_ARTICULO,NOMBRE", "COD_ARTICULO,NOMBRE", "COD_ARTICULO", False)
     End Sub
 
