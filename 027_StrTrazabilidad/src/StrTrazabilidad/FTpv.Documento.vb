@@ -353,7 +353,7 @@ Partial Public Class FTpv
         Beep()
         Beep()
         Beep()
-        MsgBox("CONFIGURACION INCORRECTA" & Chr(13) & Chr(10) & "MARCAR TICKET + CON IMPORTE")
+        MsgBox("CONFIGURACION INCORRECTA" & vbCrLf & "MARCAR TICKET + CON IMPORTE")
         Beep()
         Beep()
     End Function
