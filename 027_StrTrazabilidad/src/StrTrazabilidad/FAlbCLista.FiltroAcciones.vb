@@ -498,7 +498,7 @@ Partial Friend Class FAlbCLista
         End Try
     End Sub
 
-    Private Sub ConformarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConformarMenuItem.Click
+    Private Sub ConformarMenuItem_Click(sender As Object, e As EventArgs) Handles ConformarMenuItem.Click
         Dim i As Integer
         Try
             If XtraTabControl1.SelectedTabPageIndex <> 0 Then
