@@ -332,7 +332,7 @@ Partial Public Class XF_Expediciones
     Private Sub BAlmacenAgruparCajas_Click(sender As Object, e As EventArgs) Handles BAlmacenAgruparCajas.Click
         _ST.Core.Empresa.Docs.AlbV.WinPantallaExpedicionLector("", False)
     End Sub
-    Private Sub BBorrarIds_Click(sender As Object, e As EventArgs) Handles BOpBorrarIds.Click
+    Private Sub BOpBorrarIds_Click(sender As Object, e As EventArgs) Handles BOpBorrarIds.Click
         ModGlobal._ST.Core.Empresa.ProduccionElementos.WinPantallaBorrarElementos()
     End Sub
     Private Sub BAlmacenAsignarPedido_Click(sender As Object, e As EventArgs) Handles BAlmacenAsignarPedido.Click

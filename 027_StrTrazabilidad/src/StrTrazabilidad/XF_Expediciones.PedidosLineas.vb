@@ -322,7 +322,7 @@ Partial Public Class XF_Expediciones
         _ST.Core.Empresa.Docs.AlbV.WinPantallaExpedicionCanales()
     End Sub
 
-    Private Sub BPesaje_Click(sender As Object, e As EventArgs) Handles BOpPesajePaletsCYE.Click
+    Private Sub BOpPesajePaletsCYE_Click(sender As Object, e As EventArgs) Handles BOpPesajePaletsCYE.Click
         Try
             _ST.StrProduccion.WinPantallaPesajePalets()
         Catch ex As Exception
@@ -395,7 +395,7 @@ Partial Public Class XF_Expediciones
         End Try
     End Sub
 
-    Private Sub XtraTabC_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles XtraTabExpediciones.SelectedPageChanged
+    Private Sub XtraTabExpediciones_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles XtraTabExpediciones.SelectedPageChanged
         Try
             RellenaLista()
         Catch ex As Exception
