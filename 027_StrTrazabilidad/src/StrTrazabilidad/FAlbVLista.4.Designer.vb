@@ -1,6 +1,0 @@
-Namespace StrTrazabilidad
-Partial Class FAlbVLista
-    Inherits System.Windows.Forms.Form
-
-End Class
-End Namespace
