@@ -129,7 +129,7 @@ Partial Public Class FAlbVLista
     End Sub
 
     ' The elements of the selected notes requested from the MECALUX warehouse, each as the elements
-    ' list's "Generar archivo de expedición MECALUX" does (FElementosLista.6.vb): template
+    ' list's "Generar archivo de expedición MECALUX" does (FElementosLista.EtiquetasMecalux.vb): template
     ' MecaluxSolicitarElem, then location UbicaSalidaMecalux.
     Private Sub ExportarASGAMecaluxMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarASGAMecaluxMenuItem.Click
         Try
