@@ -430,10 +430,10 @@ Partial Public Class FAlbVLista
                                 If Desc = 0 Then
                                     Sql &= " TIP_DESC=NULL,DESCUENTO=NULL"
                                 Else
-                                    Sql &= " TIP_DESC='P',DESCUENTO=" & CType(_Sesion.Db, SL.__DB).SQL.A_Numero(Desc)
+                                    Sql &= " TIP_DESC='P',DESCUENTO=" & _Sesion.Db.SQL.A_Numero(Desc)
                                 End If
-                                Sql &= " WHERE COD_PEDIDO=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas(CoAlbvCab)
-                                If CType(_Sesion.Db, SL.__DB).EjecutarSql(Sql, False) Then
+                                Sql &= " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CoAlbvCab)
+                                If _Sesion.Db.EjecutarSql(Sql, False) Then
                                     Cont += 1
                                 Else
                                     MsgBox("Error colocando descuento " & CoAlbvCab)

@@ -116,8 +116,8 @@ Partial Public Class FElementosLista
                     End If
 
                     Sql = "SELECT " & CamposLista &
-                          " FROM " & CType(_Sesion.Db, SL.__DB).SQL.ColocarPrefijoTabla(DimeTabla()) & " P WITH(NOLOCK)"
-                    Sql &= " JOIN " & CType(_Sesion.Db, SL.__DB).SQL.ColocarPrefijoTabla("ARTICULOS") & " A WITH(NOLOCK) ON P.COD_ARTICULO=A.COD_ARTICULO"
+                          " FROM " & _Sesion.Db.SQL.ColocarPrefijoTabla(DimeTabla()) & " P WITH(NOLOCK)"
+                    Sql &= " JOIN " & _Sesion.Db.SQL.ColocarPrefijoTabla("ARTICULOS") & " A WITH(NOLOCK) ON P.COD_ARTICULO=A.COD_ARTICULO"
 
                     If TCodPedidoDepo.Text <> "" Then
                         ' Añadimos la subtabla si tenemos código de documento de deposito
@@ -432,10 +432,10 @@ Partial Public Class FElementosLista
                 NSelect = NSelect & ""
 
                 Sql = "SELECT " & NSelect
-                Sql &= " FROM " & CType(_Sesion.Db, SL.__DB).SQL.ColocarPrefijoTabla(DimeTabla()) & " P WITH(NOLOCK)"
+                Sql &= " FROM " & _Sesion.Db.SQL.ColocarPrefijoTabla(DimeTabla()) & " P WITH(NOLOCK)"
                 ' Without article grouping, CampoGroupByArticulo keeps COD_ARTICULO, and the join
                 ' works as in the ungrouped query.
-                Sql &= " JOIN " & CType(_Sesion.Db, SL.__DB).SQL.ColocarPrefijoTabla("ARTICULOS") & " A WITH(NOLOCK) ON P." & CampoGroupByArticulo & "=A.COD_ARTICULO"
+                Sql &= " JOIN " & _Sesion.Db.SQL.ColocarPrefijoTabla("ARTICULOS") & " A WITH(NOLOCK) ON P." & CampoGroupByArticulo & "=A.COD_ARTICULO"
 
                 If _UltimoFiltro <> "" Then Sql &= " WHERE " & _UltimoFiltro
                 If Ficha <> "" Then Sql &= " GROUP BY " & Ficha
