@@ -499,8 +499,7 @@ Partial Public Class FAlbVLista
                         Cont += 1
                     End If
                 Next
-                Dim Msg As String = Cont & " pedidos calculados"
-                MsgBox(Msg)
+                MsgBox(Cont & " pedidos calculados")
             Catch ex As Exception
                 SW.Util.MostrarError(ex, "")
             End Try

@@ -196,7 +196,6 @@ Partial Public Class FAlbVLista
 
     Private Sub VentasPorArticulosMenuItem_Click(sender As Object, e As EventArgs) Handles VentasPorArticulosMenuItem.Click
         Dim sFiltro As String = DimeFiltro("C", "L")
-        Dim sDiv As String = Me.sDiv
         StrT.Doc.AlbV.Lista.PorArticulos(sFiltro, sDiv)
     End Sub
 

@@ -328,8 +328,7 @@ Partial Public Class FAlbVLista
             ' Each distinct agent opens its own listing, one after another. A NULL agent arrives
             ' as "".
             For Each oRow In oT.Rows
-                Dim Agente As String = oRow(0).ToString
-                ListaVentasPorClientesParaAgente(Agente)
+                ListaVentasPorClientesParaAgente(oRow(0).ToString)
             Next
 
         Catch ex As Exception

@@ -687,8 +687,7 @@ Partial Public Class FAlbVLista
                 ' gives the kilo list.
                 For Each row As DataRow In Datos.Rows
 
-                    Dim Tipo As String = row.Item(0).ToString
-                    TTipo.Text = Tipo
+                    TTipo.Text = row.Item(0).ToString
                     If TipoLista = 0 Then
 
                         ListaPorClientes(0)
