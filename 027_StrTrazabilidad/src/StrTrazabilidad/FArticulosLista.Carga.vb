@@ -53,8 +53,8 @@ Partial Public Class FArticulosLista
             Dim GenerarEan13 = Extensiones.A_Integer(_ST.Core.ParametroConfiguracion("ArticEan13Generar")) <> 0
             If GenerarEan13 Then
                 ' Any product still without an EAN triggers the generation before closing.
-                Dim x = _Sesion.Db.DimeValorCampo("SELECT COD_ARTICULO FROM ARTICULOS WHERE COD_EAN IS NULL")
-                If x <> "" Then
+                Dim ArticuloSinEan = _Sesion.Db.DimeValorCampo("SELECT COD_ARTICULO FROM ARTICULOS WHERE COD_EAN IS NULL")
+                If ArticuloSinEan <> "" Then
                     ' The handler ignores its arguments, so Nothing is passed. Without full
                     ' permissions it only shows a message.
                     Me.GenerarCodigosEAN13MenuItem_Click(Nothing, Nothing)
