@@ -363,9 +363,7 @@ Partial Public Class FArticulosLista
     ''' </summary>
     Private Sub GridFamilias_DoubleClick(sender As Object, e As EventArgs) Handles GridFamilias.DoubleClick
         Try
-            Dim x As String
-            x = StrT.Datos.Grid.Actual(_StrGridFamilias, Nothing)
-            TFamilia.Text = x
+            TFamilia.Text = StrT.Datos.Grid.Actual(_StrGridFamilias, Nothing)
             RellenaArticulos()
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
@@ -374,9 +372,7 @@ Partial Public Class FArticulosLista
 
     Private Sub GridTipos_DoubleClick(sender As Object, e As EventArgs) Handles GridTipos.DoubleClick
         Try
-            Dim x As String
-            x = StrT.Datos.Grid.Actual(_StrGridTipos, Nothing)
-            TTipo.Text = x
+            TTipo.Text = StrT.Datos.Grid.Actual(_StrGridTipos, Nothing)
             RellenaArticulos()
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
