@@ -4,7 +4,7 @@ Namespace StrTrazabilidad
     ' and the total of the delivery notes chosen to invoice.
     Partial Friend Class FAlbVAgruparEnFra
 
-        Private ax As Boolean
+        Private _FormActivado As Boolean
 
         ''' <summary>
         ''' Shows in LImporte_0 the sum of the amounts in euros (base, VAT and surcharge, as the lists

@@ -8,10 +8,10 @@ Partial Friend Class FAlbVAgruparEnFra
 
     Private Sub FAlbVAgruparEnFra_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Try
-            ' The ax flag makes the form maximize only on its first activation; later activations
+            ' The _FormActivado flag makes the form maximize only on its first activation; later activations
             ' keep whatever window state the user has set.
-            If ax = False Then
-                ax = True
+            If _FormActivado = False Then
+                _FormActivado = True
                 WindowState = FormWindowState.Maximized
             End If
         Catch ex As Exception
