@@ -159,7 +159,7 @@ Partial Public Class FFrasLista
 
                     ' The two discounts are combined in cascade. Example: 10 and 5 give 10 + 5 -
                     ' 0.5 = 14.50, which becomes "1450" once the separator is removed.
-                    Dto = CStr(Format(Dto1 + Dto2 - (Dto1 * Dto2 / 100), "0.00"))
+                    Dto = Format(Dto1 + Dto2 - (Dto1 * Dto2 / 100), "0.00")
                     ' Amounts are written with implied decimals, so only the separator is dropped
                     ' and the digits keep their places.
                     Dto = Dto.Replace(_ST.Core.SeparadorDecimal, "")
