@@ -103,7 +103,7 @@ Partial Public Class FMatVRomaneo
             Dim f As String = Format(Now, "d")
             If StrInputBox("Fecha de la muerte", f, False, True, "", False, False, False, False) Then
                 Dim m1 As String = ""
-                Dim mFinal As String = CStr(StrT.Doc.MatV.Partidas.Linea.DimeValorCampo(id, linea, "Observacion"))
+                Dim mFinal As String = StrT.Doc.MatV.Partidas.Linea.DimeValorCampo(id, linea, "Observacion")
                 If StrInputBox("Causa:", m1, False, False, "", False, False, False, False) Then
                     ' The cause is appended on a new line behind any existing observation. For
                     ' example, "X" with cause "Cojera" becomes "X" + CRLF + "BAM:Cojera".
@@ -119,7 +119,7 @@ Partial Public Class FMatVRomaneo
                     ' unchanged.
                     strsql &= " OrdenMatanza=-1"
                     strsql &= ",BajaAnteMortem=1"
-                    strsql &= ",Observacion=" & _Sesion.Db.SQL.PonComillas(CStr(mFinal))
+                    strsql &= ",Observacion=" & _Sesion.Db.SQL.PonComillas(mFinal)
                     strsql &= ",FechaMatanza=" & _Sesion.Db.SQL.A_Fecha(CDate(f), False)
                     strsql &= " WHERE Id=" & CInt(id) & " AND Linea=" & linea.ToString & " AND OrdenMatanza IS NULL"
                     If (_Sesion.Db.EjecutarSql(strsql, False)) Then
@@ -282,7 +282,7 @@ Partial Public Class FMatVRomaneo
                         Dim lId As Integer = _Sesion.Db.A_Integer(row("Id"))
                         Dim linea As Integer = _Sesion.Db.A_Integer(row("Linea"))
                         Dim Orden As Integer = StrT.Doc.MatV.Partidas.Linea.DimeOrdenMatanza(lId, linea)
-                        Dim mFechaMatanza As String = CStr(StrT.Doc.MatV.Partidas.Linea.DimeValorCampo(lId, linea, "FechaMatanza"))
+                        Dim mFechaMatanza As String = StrT.Doc.MatV.Partidas.Linea.DimeValorCampo(lId, linea, "FechaMatanza")
                         ' The row with the lowest OrdenMatanza wins, and menorFecha is that row's
                         ' date. It is not necessarily the earliest date in the selection.
                         If Orden < menorOrden And IsDate(mFechaMatanza) Then
