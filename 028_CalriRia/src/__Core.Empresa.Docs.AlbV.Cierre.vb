@@ -121,7 +121,7 @@ Partial Public Class __Core
                         End If
 
 
-                        Dim PreguntarRepartidor As Boolean = DirectCast(_DB, SL.__DB).A_Boolean(_core.Empresa.TiposTercero.ValorCampo(tipoTercero, "CH_ALBV_REPART_PREG", False))
+                        Dim PreguntarRepartidor As Boolean = _DB.A_Boolean(_core.Empresa.TiposTercero.ValorCampo(tipoTercero, "CH_ALBV_REPART_PREG", False))
 
                         ' Series precedence: the caller's value, then the forced parameter, then
                         ' SERIE_ALBARAN of the third-party type, then a prompt or the default.

@@ -27,9 +27,9 @@ Partial Public Class __Core
                 End If
               End If
 
-              Dim Filtro As String = "COD_PEDIDO=" & CType(_DB, SL.__DB).SQL.PonComillas(CodPedido)
+              Dim Filtro As String = "COD_PEDIDO=" & _DB.SQL.PonComillas(CodPedido)
               Dim sSQL = "SELECT * FROM " & _core.Empresa.Docs.TablaAlbVCab & " WHERE " & Filtro
-              Dim tXP As DataTable = CType(_DB, SL.__DB).DataTable(sSQL)
+              Dim tXP As DataTable = _DB.DataTable(sSQL)
               If tXP Is Nothing OrElse tXP.Rows.Count = 0 Then
                 If FLog IsNot Nothing Then FLog.NuevaLinea("No encontrado pedido " & CodPedido) Else MsgBox("No encontrado " & CodPedido)
                 Return ""
@@ -58,13 +58,13 @@ Partial Public Class __Core
               ' The new header is dated today through DimeFecha and copies the original's
               ' customer, centre, VAT regime and flags. codPedidoDado is passed through unchanged.
               Dim sCodPedido As String = GrabarCabecera(TipoAccion, CodTercero, sCodCentro, _core.DimeFecha(), FechaEntrega, TipoTercero, oRow("DIVISA").ToString, RegIva _
-                                                         , CType(_DB, SL.__DB).A_Integer(oRow("HORA_REPARTO")) _
-                                                         , CType(_DB, SL.__DB).A_Boolean(oRow("TIPO_PEDIDO")) _
+                                                         , _DB.A_Integer(oRow("HORA_REPARTO")) _
+                                                         , _DB.A_Boolean(oRow("TIPO_PEDIDO")) _
                                                          , oRow("OBSERVACIONES").ToString _
                                                          , oRow("TIPO").ToString _
                                                          , oRow("AGENTE").ToString _
                                                          , oRow("REPARTIDOR").ToString _
-                                                         , CType(_DB, SL.__DB).A_Boolean(oRow("CH_IVA_INCLUIDO")) _
+                                                         , _DB.A_Boolean(oRow("CH_IVA_INCLUIDO")) _
                                                          , oRow("REF_PED_CLIENTE").ToString,, codPedidoDado,,,,,,,,,,,,,,,, oRow("TIPO_CHECK").ToString _
                                                          )
               If sCodPedido <> "" Then
@@ -73,7 +73,7 @@ Partial Public Class __Core
                 ' only in kg or only in units is skipped.
                 If SoloLineasNoServidas Then FiltroLin &= " AND UD_REAL=0 AND KG_REAL=0"
                 sSQL = "SELECT * FROM " & _core.Empresa.Docs.TablaAlbVLin & " WHERE " & FiltroLin & " ORDER BY SIGES_NMLINEA"
-                Dim tXL As DataTable = CType(_DB, SL.__DB).DataTable(sSQL)
+                Dim tXL As DataTable = _DB.DataTable(sSQL)
                 ' When the original has no lines, or none are unserved, the new header is still
                 ' kept and its code is returned.
                 If tXL Is Nothing OrElse tXL.Rows.Count = 0 Then
@@ -84,10 +84,10 @@ Partial Public Class __Core
                     Dim nLin As Integer = A_Integer_O(oRowL("SIGES_NMLINEA"))
                     Dim CodArticulo As String = oRowL("COD_ARTICULO").ToString
                     Dim Concepto As String = oRowL("Concepto").ToString
-                    Dim nUds As Double = CType(_DB, SL.__DB).A_Double(oRowL("UDS"))
-                    Dim nPeso As Double = CType(_DB, SL.__DB).A_Double(oRowL("PESO"))
-                    Dim nUdReal As Double = CType(_DB, SL.__DB).A_Double(oRowL("UD_REAL"))
-                    Dim nKgReal As Double = CType(_DB, SL.__DB).A_Double(oRowL("KG_REAL"))
+                    Dim nUds As Double = _DB.A_Double(oRowL("UDS"))
+                    Dim nPeso As Double = _DB.A_Double(oRowL("PESO"))
+                    Dim nUdReal As Double = _DB.A_Double(oRowL("UD_REAL"))
+                    Dim nKgReal As Double = _DB.A_Double(oRowL("KG_REAL"))
                     ' With ClonarComoPedido True (the default) the served quantities are zeroed,
                     ' so the copy starts as an unserved order. With False the real uds and kg are
                     ' copied, and cambiarSigno negates them as well.
@@ -107,7 +107,7 @@ Partial Public Class __Core
                     Dim Lote As String = ""
                     Dim nPrecio As Double
                     If MantenerPrecios Then
-                      nPrecio = CType(_DB, SL.__DB).A_Double(oRowL("PRECIO"))
+                      nPrecio = _DB.A_Double(oRowL("PRECIO"))
                     Else
                       Dim sFechaPedidoOr As String = ""
                       If IsDate(oRow("FECHA_PEDIDO")) Then sFechaPedidoOr = Format(oRow("FECHA_PEDIDO"), "d")
@@ -160,11 +160,11 @@ Partial Public Class __Core
             If CodPedido = "" Then Return False
             ' An empty MotivoModif writes an empty reason code. The user and the current time are
             ' stamped in either case.
-            Dim sSQL As String = "UPDATE " & _core.Empresa.Docs.TablaAlbVCab & " SET COD_MODIFICACION=" & CType(_DB, SL.__DB).SQL.PonComillas(MotivoModif)
-            sSQL &= ",MODIFICADO_POR=" & CType(_DB, SL.__DB).SQL.PonComillas(_core.Identificacion.Usuario.Codigo)
-            sSQL &= ",FECHA_MODIF=" & CType(_DB, SL.__DB).SQL.A_Fecha(Now)
-            sSQL &= " WHERE COD_PEDIDO=" & CType(_DB, SL.__DB).SQL.PonComillas(CodPedido)
-            Dim nRes As Integer = CType(_DB, SL.__DB).EjecutarSql(sSQL)
+            Dim sSQL As String = "UPDATE " & _core.Empresa.Docs.TablaAlbVCab & " SET COD_MODIFICACION=" & _DB.SQL.PonComillas(MotivoModif)
+            sSQL &= ",MODIFICADO_POR=" & _DB.SQL.PonComillas(_core.Identificacion.Usuario.Codigo)
+            sSQL &= ",FECHA_MODIF=" & _DB.SQL.A_Fecha(Now)
+            sSQL &= " WHERE COD_PEDIDO=" & _DB.SQL.PonComillas(CodPedido)
+            Dim nRes As Integer = _DB.EjecutarSql(sSQL)
             If nRes Then Return True
             Return False
           Catch ex As Exception
@@ -177,7 +177,7 @@ Partial Public Class __Core
 
 
             Dim sSQL As String = "SELECT CODIGO,DESCRIPCION FROM TB_ALB_MODIFICACION ORDER BY CODIGO"
-            Dim tEst As DataTable = CType(_DB, SL.__DB).DataTable(sSQL)
+            Dim tEst As DataTable = _DB.DataTable(sSQL)
             Dim sRes As String = SW.__DB.__WPantalla_Seleccion(tEst, "Seleccione motivo de modificación")
             ' Whatever the selection returns, including an empty value, is written to the order
             ' when a code is given.
@@ -193,8 +193,8 @@ Partial Public Class __Core
         Public Function MotivoModificacion_Descripcion(ByVal Codigo As String) As String
           Try
             Dim sSQL As String = "SELECT DESCRIPCION FROM TB_ALB_MODIFICACION"
-            sSQL &= " WHERE CODIGO=" & CType(_DB, SL.__DB).SQL.PonComillas(Codigo)
-            Return CType(_DB, SL.__DB).DimeValorCampo(sSQL)
+            sSQL &= " WHERE CODIGO=" & _DB.SQL.PonComillas(Codigo)
+            Return _DB.DimeValorCampo(sSQL)
           Catch ex As Exception
             SW.Util.MostrarError(ex)
             Return ""
@@ -269,9 +269,9 @@ Partial Public Class __Core
             ' bultos. The columns are read by position 0 to 3, so the SELECT order matters.
             Dim sqlPakin = "SELECT COD_ARTICULO,PrecioVenta,SUM(NUM_BULTOS),SUM(CANTIDADDESTINO)"
             sqlPakin &= " FROM ELEM_RECEPCION"
-            sqlPakin &= " WHERE COD_PEDIDO_VENTA=" & CType(_DB, SL.__DB).SQL.PonComillas(codPedido)
+            sqlPakin &= " WHERE COD_PEDIDO_VENTA=" & _DB.SQL.PonComillas(codPedido)
             sqlPakin &= " GROUP BY COD_ARTICULO,PrecioVenta"
-            Dim tPakin As DataTable = CType(_DB, SL.__DB).DataTable(sqlPakin)
+            Dim tPakin As DataTable = _DB.DataTable(sqlPakin)
             If tPakin Is Nothing OrElse tPakin.Rows.Count = 0 Then
               MsgBox("NO HAY PACKING-LIST")
               Return False
@@ -293,17 +293,17 @@ Partial Public Class __Core
             For Each oRow As DataRow In tPakin.Rows
               n += 1
               Dim sCodArticulo As String = oRow(0).ToString
-              Dim nPrecio As Double = CType(_DB, SL.__DB).A_Double(oRow(1))
-              Dim nBultos As Decimal = CType(_DB, SL.__DB).A_Decimal(oRow(2))
-              Dim nUds As Double = CType(_DB, SL.__DB).A_Double(oRow(3))
+              Dim nPrecio As Double = _DB.A_Double(oRow(1))
+              Dim nBultos As Decimal = _DB.A_Decimal(oRow(2))
+              Dim nUds As Double = _DB.A_Double(oRow(3))
               If _core.Empresa.Docs.AlbV.GrabarLinea(codPedido, FechaEntrega, sCodArticulo, sCodTercero, Puerto, Driver, RegIva, , , nPrecio, nBultos, nUds, nBultos, nUds, "AGRUP", "", "", False, n) Then
                 'actualizo la linea
-                Dim sSQL = "UPDATE ELEM_RECEPCION SET LIN_PEDIDO=" & n & " WHERE COD_PEDIDO_VENTA=" & CType(_DB, SL.__DB).SQL.PonComillas(codPedido)
-                sSQL &= " AND COD_ARTICULO=" & CType(_DB, SL.__DB).SQL.PonComillas(sCodArticulo)
+                Dim sSQL = "UPDATE ELEM_RECEPCION SET LIN_PEDIDO=" & n & " WHERE COD_PEDIDO_VENTA=" & _DB.SQL.PonComillas(codPedido)
+                sSQL &= " AND COD_ARTICULO=" & _DB.SQL.PonComillas(sCodArticulo)
                 ' Prices are matched within 0.0001 rather than by equality, because they are
                 ' doubles and must match the same group that produced the line.
-                sSQL &= " AND ABS(PRECIOVENTA-" & CType(_DB, SL.__DB).SQL.A_Numero(nPrecio) & ")<0.0001"
-                Dim nRg As Integer = CType(_DB, SL.__DB).EjecutarSql(sSQL)
+                sSQL &= " AND ABS(PRECIOVENTA-" & _DB.SQL.A_Numero(nPrecio) & ")<0.0001"
+                Dim nRg As Integer = _DB.EjecutarSql(sSQL)
                 If nRg Then
                   'ok
                 End If

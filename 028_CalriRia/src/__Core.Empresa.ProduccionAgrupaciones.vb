@@ -31,7 +31,7 @@ Partial Public Class __Core
                         Dim sql As String = $"UPDATE {_core.Empresa.TablaElementos(False)}" &
                             $" SET CONT_ET={numContET}" &
                             $" WHERE COD_PALET={codPalet.SQL_EntreComillas("'")}"
-                        Dim items As Integer = CType(_core.dbE, SL.__DB).EjecutarSql(sql, False)
+                        Dim items As Integer = _core.dbE.EjecutarSql(sql, False)
                         DarMensaje($"Contador {numContET}. Items{items}{vbCrLf}{codPalet}")
                     End If
 
@@ -263,7 +263,7 @@ Partial Public Class __Core
                             'actualizo este elemento
                             Sql = "UPDATE " & Tabla & " SET COD_PALET=" & db.SQL.PonComillas(ArrPalets(Indices(NumElem) - 1)) &
                         " WHERE ID=" & db.SQL.PonComillas(id)
-                            If CType(db, SL.__DB).EjecutarSql(Sql, False) Then
+                            If db.EjecutarSql(Sql, False) Then
                             Else
                                 MsgBox("Error actualizando ID " & id)
                             End If
@@ -423,7 +423,7 @@ Partial Public Class __Core
             Public Function DimeNumeroCajas(sscc As String) As Integer
                 Dim sql As String = "SELECT SUM(NumCajas) FROM " & TablaElementos
                 sql &= " WHERE COD_PALET=" & sscc.SQL_EntreComillas("'")
-                Return CType(_core.dbE, SL.__DB).DimeValorCampo(sql).A_Integer
+                Return _core.dbE.DimeValorCampo(sql).A_Integer
             End Function
 
             Public Function EstaBloqueado(dbIds As SW.__DB, sscc As String, Optional comprLoteSTR As Boolean = True, Optional comprLoteSGI As Boolean = False, Optional tipo As TipoAgrupaciones = TipoAgrupaciones.SinDefinir,
@@ -519,7 +519,7 @@ Partial Public Class __Core
                         Dim prefijo8 As String = _core.ParametroConfiguracion("PrefijoPalet_8Dig")
                         If prefijo8 = "" Then
                             Dim sqlUlt As String = "SELECT TOP 1 SSCC FROM TB_PALET_EAN ORDER BY SSCC DESC"
-                            Dim vUlt() As Object = CType(_core.dbE, SL.__DB).DimeValorCampos(sqlUlt)
+                            Dim vUlt() As Object = _core.dbE.DimeValorCampos(sqlUlt)
                             If vUlt IsNot Nothing Then
                                 ultSSCC = vUlt(0).ToString
                                 ' A stored code is taken as prefix + 9 counter digits + 1 check
@@ -579,7 +579,7 @@ Partial Public Class __Core
                 sql &= vbTab & "FechaCrea" & vbTab & "GETDATE()"
                 sql &= vbTab & "UsuarioCrea" & vbTab & _core.dbE.SQL.PonComillas(_core.Identificacion.Usuario.Codigo)
 
-                If CType(_core.dbE, SL.__DB).NuevoRegistro("TB_PALET_EAN", sql, False, "") Then
+                If _core.dbE.NuevoRegistro("TB_PALET_EAN", sql, False, "") Then
                     Return True
                 Else
                     Return False
@@ -622,7 +622,7 @@ Partial Public Class __Core
                     Case 0
 
                     Case 1
-                        respNumeroRegistros = CType(_core.dbE, SL.__DB).A_Integer(dtNumeroValor.Rows(0)(0))
+                        respNumeroRegistros = _core.dbE.A_Integer(dtNumeroValor.Rows(0)(0))
                         respValor = dtNumeroValor.Rows(0)(1)
                         Return True
                     Case Else

@@ -92,11 +92,11 @@ Partial Public Class __Core
                                         ' For a grouping, every row that shares the COD_PALET gets
                                         ' the same short code, not just the row for id. When the
                                         ' row has no pallet code, nothing is stored.
-                                        CType(_core.dbE, SL.__DB).EjecutarSql("UPDATE " & tablaAlternativa & " SET COD_CORTO=" & CType(_core.dbE, SL.__DB).SQL.PonComillas(idCorto) & " WHERE COD_PALET=" & CType(_core.dbE, SL.__DB).SQL.PonComillas(cadPalet), False)
+                                        _core.dbE.EjecutarSql("UPDATE " & tablaAlternativa & " SET COD_CORTO=" & _core.dbE.SQL.PonComillas(idCorto) & " WHERE COD_PALET=" & _core.dbE.SQL.PonComillas(cadPalet), False)
                                         Me._core.Utilidades.Etiquetado.ReemplazarVariablesId("", ".", "", Nothing, "")
                                     End If
                                 Else
-                                    CType(_core.dbE, SL.__DB).EjecutarSql("UPDATE " & tablaAlternativa & " SET COD_CORTO=" & CType(_core.dbE, SL.__DB).SQL.PonComillas(idCorto) & " WHERE ID=" & CType(_core.dbE, SL.__DB).SQL.PonComillas(id), False)
+                                    _core.dbE.EjecutarSql("UPDATE " & tablaAlternativa & " SET COD_CORTO=" & _core.dbE.SQL.PonComillas(idCorto) & " WHERE ID=" & _core.dbE.SQL.PonComillas(id), False)
                                     Me._core.Utilidades.Etiquetado.ReemplazarVariablesId("", ".", "", Nothing, "")
                                 End If
 
@@ -263,8 +263,8 @@ Partial Public Class __Core
                     ' the item's own data takes precedence. The cutting-room registry is never
                     ' taken from the part.
                     If parte <> "" Then
-                        Dim sql As String = "SELECT PAIS_ORIGEN,PAIS_CRIANZA,PAIS_MATANZA,PAIS_DESPIECE,NRS_MATADERO FROM TB_PARTES WHERE PARTE=" & CType(_core.dbE, SL.__DB).SQL.PonComillas(parte)
-                        Dim aCampos() As Object = CType(_core.dbE, SL.__DB).DimeValorCampos(sql)
+                        Dim sql As String = "SELECT PAIS_ORIGEN,PAIS_CRIANZA,PAIS_MATANZA,PAIS_DESPIECE,NRS_MATADERO FROM TB_PARTES WHERE PARTE=" & _core.dbE.SQL.PonComillas(parte)
+                        Dim aCampos() As Object = _core.dbE.DimeValorCampos(sql)
                         If Not aCampos Is Nothing Then
                             If paisOri = "" Then paisOri = aCampos(0).ToString
                             If paisCri = "" Then paisCri = aCampos(1).ToString
@@ -287,9 +287,9 @@ Partial Public Class __Core
                     ' The delegation's sanitary registry is only queried when the template uses
                     ' it.
                     If InStr(formatoEti, "{NRS_Del}") > 0 Then
-                        Dim sql As String = "SELECT N_REG_SANITARIO FROM TB_DELEGACIONES WHERE EMPRESA=" & CType(_core.dbE, SL.__DB).SQL.PonComillas(Me._core.Sistema.Empresa.Codigo) & _
-                            " AND DELEGACION=" & CType(_core.dbE, SL.__DB).SQL.PonComillas(Me._core.Sistema.Empresa.Delegacion)
-                        Dim idTmp As String = CType(_core.dbE, SL.__DB).DimeValorCampo(sql)
+                        Dim sql As String = "SELECT N_REG_SANITARIO FROM TB_DELEGACIONES WHERE EMPRESA=" & _core.dbE.SQL.PonComillas(Me._core.Sistema.Empresa.Codigo) & _
+                            " AND DELEGACION=" & _core.dbE.SQL.PonComillas(Me._core.Sistema.Empresa.Delegacion)
+                        Dim idTmp As String = _core.dbE.DimeValorCampo(sql)
                         formatoEti = formatoEti.Replace("{NRS_Del}", idTmp)
                     End If
 
@@ -324,11 +324,11 @@ Partial Public Class __Core
                     If CalcularFechas(codArticulo, codCliente, esCongelado, Despiece, fechaCad, fechaCadFresco, fechaCadCong) = False Then Return False
 
                     Dim sql As String = "UPDATE " & tablaDatos & " SET"
-                    sql &= " FECHA_CAD=" & CType(_DB, SL.__DB).SQL.A_Fecha(fechaCad, False)
-                    sql &= ",FechaCadCong=" & CType(_DB, SL.__DB).SQL.A_Fecha(fechaCadCong, False)
-                    sql &= " WHERE ID=" & CType(_DB, SL.__DB).SQL.PonComillas(Id)
+                    sql &= " FECHA_CAD=" & _DB.SQL.A_Fecha(fechaCad, False)
+                    sql &= ",FechaCadCong=" & _DB.SQL.A_Fecha(fechaCadCong, False)
+                    sql &= " WHERE ID=" & _DB.SQL.PonComillas(Id)
                     ' Success requires EjecutarSql to return a non-zero result.
-                    If CType(_DB, SL.__DB).EjecutarSql(sql, False) <> 0 Then Return True
+                    If _DB.EjecutarSql(sql, False) <> 0 Then Return True
                     Return False
                 Catch ex As Exception
                     MostrarError(ex, "")
@@ -362,7 +362,7 @@ Partial Public Class __Core
                 If Me.Tabla = tablaDatos OrElse tablaDatos = "" Then
                     dr = Me.DataRow(id)
                 Else
-                    dr = CType(_DB, SL.__DB).DimeDataRow("SELECT * FROM " & tablaDatos & " WHERE ID=" & CType(_DB, SL.__DB).SQL.PonComillas(id))
+                    dr = _DB.DimeDataRow("SELECT * FROM " & tablaDatos & " WHERE ID=" & _DB.SQL.PonComillas(id))
                 End If
                 Return CalcularFechas(dr, EsCongelado, tablaDatos)
             End Function
@@ -421,9 +421,9 @@ Partial Public Class __Core
 
 
                         Dim sql As String = "UPDATE " & tablaDatos & " SET"
-                        sql &= " FECHA_CAD=" & CType(_core.dbE, SL.__DB).SQL.A_Fecha(CDate(fechaCad), False)
+                        sql &= " FECHA_CAD=" & _core.dbE.SQL.A_Fecha(CDate(fechaCad), False)
                         Dim FPPR As String = Format(fechaCadCong, "d")
-                        sql &= ",FechaCadCong=" & CType(_core.dbE, SL.__DB).SQL.A_Fecha(fechaCadCong, False)
+                        sql &= ",FechaCadCong=" & _core.dbE.SQL.A_Fecha(fechaCadCong, False)
                         ' Estado is rewritten to match the EsCongelado flag, so calling this with
                         ' the wrong flag also changes the item's state.
                         If EsCongelado Then sql &= ",Estado='C'" Else sql &= ",Estado='F'"
@@ -434,13 +434,13 @@ Partial Public Class __Core
                         ' FechaCadCong is always overwritten.
                         If Not IsDate(FPref) OrElse CDate(FPref).Year < 1950 Then
                             FPref = Format(FCP, "d")
-                            sql &= ",FECHA_PREF=" & CType(_core.dbE, SL.__DB).SQL.A_Fecha(FCP, False)
+                            sql &= ",FECHA_PREF=" & _core.dbE.SQL.A_Fecha(FCP, False)
                         Else
                             FPref = ""
                         End If
                         sql &= " WHERE ID=" & idRegistro.SQL_EntreComillas("'")
                         ' A zero result from EjecutarSql counts as failure and shows a warning.
-                        If CType(_core.dbE, SL.__DB).EjecutarSql(sql, False) <> 0 Then
+                        If _core.dbE.EjecutarSql(sql, False) <> 0 Then
                             Return True
                         Else
                             _core.Utilidades.W_Ko("Error actualizando fecha de caducidad", 0, False)
@@ -461,8 +461,8 @@ Partial Public Class __Core
                 ' element table.
                 If campos = "" Then campos = "*"
                 If tablaElementos = "" Then tablaElementos = _core.Empresa.TablaElementos(False)
-                Dim sql As String = "SELECT " & campos & " FROM " & tablaElementos & " WHERE ID=" & CType(_core.dbE, SL.__DB).SQL.PonComillas(id)
-                Return CType(_core.dbE, SL.__DB).DimeDataRow(sql)
+                Dim sql As String = "SELECT " & campos & " FROM " & tablaElementos & " WHERE ID=" & _core.dbE.SQL.PonComillas(id)
+                Return _core.dbE.DimeDataRow(sql)
             End Function
             Function DimeCodArticulo(id As String, Optional tabla_ As String = "") As String
                 ' The item's own table is read through the master. Any other table is queried
@@ -470,7 +470,7 @@ Partial Public Class __Core
                 If tabla_ = "" OrElse tabla_ = Me.Tabla Then
                     Return Me.ValorCampo_s(id, "COD_ARTICULO", False)
                 Else
-                    Return CType(_DB, SL.__DB).DimeValorCampo("SELECT COD_ARTICULO FROM " & tabla_ & " WHERE ID=" & id.SQL_EntreComillas("'"))
+                    Return _DB.DimeValorCampo("SELECT COD_ARTICULO FROM " & tabla_ & " WHERE ID=" & id.SQL_EntreComillas("'"))
                 End If
             End Function
 

@@ -131,7 +131,7 @@ Partial Public Class __Core
 
                 End If
 
-                Dim dr As DataRow = CType(db, SL.__DB).DimeDataRow(sql)
+                Dim dr As DataRow = db.DimeDataRow(sql)
                 If IsNothing(dr) Then
                     ' Empty countries default to ES and are converted with CodIsoAlfa only on the
                     ' insert path. The "Repe" log shows the caller's raw values.
@@ -153,7 +153,7 @@ Partial Public Class __Core
                     ' The empty string from the first overload skips it.
                     If IsDate(fMatanza) AndAlso CDate(fMatanza).Year > 2000 Then SL.__DB.__CV_Incrementar(campos, valores, "BA_FSA", CDate(fMatanza))
 
-                    If CType(db, SL.__DB).NuevoRegistro("STR_SGI_BATCHES_BUFFER", campos, valores) Then
+                    If db.NuevoRegistro("STR_SGI_BATCHES_BUFFER", campos, valores) Then
                         ' The result is set through the function name, so when NuevoRegistro fails
                         ' the function still returns False after logging "Error".
                         DeclararLoteStr = True
@@ -275,7 +275,7 @@ Partial Public Class __Core
                 End If
 
                 'Para despojos y recepciones no hay trazabilidad por código de articulo, la fecha no se le puede hacer caso ya que la usamos para calcular el lote de recepcion
-                Dim dr As DataRow = CType(_core.dbE, SL.__DB).DimeDataRow(sql)
+                Dim dr As DataRow = _core.dbE.DimeDataRow(sql)
                 ' The fallback queries go to db, not dbE. The article-filtered view is tried only
                 ' when codArticulo is given.
                 If dr Is Nothing Then
@@ -287,7 +287,7 @@ Partial Public Class __Core
                     sql &= ",F_PRODUCCION F_ENVASADO"
                     sql &= " FROM VW_BATCH_TRZ_INFO BA"
                     sql &= " WHERE BA.VBI_BA_ID = " & lote.SQL_EntreComillas("'")
-                    dr = CType(db, SL.__DB).DimeDataRow(sql)
+                    dr = db.DimeDataRow(sql)
                     If dr Is Nothing Then
                         If codArticulo <> "" Then
                             sql = "SELECT F_PRODUCCION PROD_DATE"
@@ -298,7 +298,7 @@ Partial Public Class __Core
                             sql &= " FROM VW_BATCH_INFO BA"
                             sql &= " WHERE BA.VBI_BA_ID = " & lote.SQL_EntreComillas("'")
                             sql &= " And BA.VBI_RD_ID = " & codArticulo.SQL_EntreComillas("'")
-                            dr = CType(db, SL.__DB).DimeDataRow(sql)
+                            dr = db.DimeDataRow(sql)
                         End If
                     End If
                 End If
@@ -379,11 +379,11 @@ Partial Public Class __Core
                     Dim sql As String = "Select t.bh_date_env,t.bh_date"
 
                     sql &= " FROM BIZ_HISTORIAL t"
-                    sql &= " where t.bh_batch = " & CType(db, SL.__DB).SQL.PonComillas(lote)
+                    sql &= " where t.bh_batch = " & db.SQL.PonComillas(lote)
                     ' Without an article, the newest row for the lot across all articles is used.
-                    If codArticulo <> "" Then sql &= " and t.bh_rd_id=" & CType(db, SL.__DB).SQL.PonComillas(codArticulo)
+                    If codArticulo <> "" Then sql &= " and t.bh_rd_id=" & db.SQL.PonComillas(codArticulo)
                     sql &= " order by t.bh_date desc"
-                    Dim dr As DataRow = CType(db, SL.__DB).DimeDataRow(sql)
+                    Dim dr As DataRow = db.DimeDataRow(sql)
                     If Not dr Is Nothing Then
                         Dim fechaEnvasado As String = ""
                         ' Column 1 is bh_date and column 0 is bh_date_env. fechaProduccion keeps
@@ -418,15 +418,15 @@ Partial Public Class __Core
                     Dim sql As String = "Select t.bh_batch,t.bh_date_env"
                     sql &= " FROM BIZ_HISTORIAL t"
                     sql &= " JOIN LABELERS l On t.bh_la_id = l.la_id"
-                    sql &= " where t.bh_rd_id=" & CType(db, SL.__DB).SQL.PonComillas(codArticulo)
-                    sql &= " AND l.LA_ADDRESS=" & CType(db, SL.__DB).SQL.PonComillas(ipEtiquetadora)
+                    sql &= " where t.bh_rd_id=" & db.SQL.PonComillas(codArticulo)
+                    sql &= " AND l.LA_ADDRESS=" & db.SQL.PonComillas(ipEtiquetadora)
                     ' Only bh_motivo=2 rows count. trunc(SYSDATE) keeps rows from midnight today
                     ' on the database clock, so a lot labelled yesterday returns "".
                     sql &= " And bh_motivo=2"
-                    sql &= " AND t.bh_traz=" & CType(db, SL.__DB).SQL.PonComillas(loteDespiece)
+                    sql &= " AND t.bh_traz=" & db.SQL.PonComillas(loteDespiece)
                     sql &= " and t.bh_date>=trunc(SYSDATE)"
                     sql &= " order by bh_date desc"
-                    Dim dr As DataRow = CType(db, SL.__DB).DimeDataRow(sql)
+                    Dim dr As DataRow = db.DimeDataRow(sql)
                     ' When nothing matches or db is Nothing the result is "", and respFechaEnvase
                     ' is left as passed.
                     If Not dr Is Nothing Then
@@ -462,14 +462,14 @@ Partial Public Class __Core
                     Dim sql As String = "Select t.bh_batch,t.bh_date_env"
                     sql &= " FROM BIZ_HISTORIAL t"
                     sql &= " JOIN LABELERS l On t.bh_la_id = l.la_id"
-                    sql &= " where t.bh_rd_id=" & CType(db, SL.__DB).SQL.PonComillas(codArticulo)
-                    sql &= " AND l.LA_ADDRESS=" & CType(db, SL.__DB).SQL.PonComillas(ipEtiquetadora)
+                    sql &= " where t.bh_rd_id=" & db.SQL.PonComillas(codArticulo)
+                    sql &= " AND l.LA_ADDRESS=" & db.SQL.PonComillas(ipEtiquetadora)
                     sql &= " And bh_motivo=2"
                     ' Same query as DimeLoteEnvasado but without the bh_traz filter: the newest
                     ' bh_motivo=2 row of today for this article and labeller address.
                     sql &= " and t.bh_date>=trunc(SYSDATE)"
                     sql &= " order by bh_date desc"
-                    Dim dr As DataRow = CType(db, SL.__DB).DimeDataRow(sql)
+                    Dim dr As DataRow = db.DimeDataRow(sql)
                     If Not dr Is Nothing Then
                         If IsDate(dr(1)) Then
                             respFechaEnvase = Format(dr(1), "d")
