@@ -471,7 +471,7 @@ Partial Public Class __Core
                     Dim texto = ""
                     If casillaTexto IsNot Nothing Then texto = casillaTexto.Text
                     ' Lists every branch of the current company, annulled ones included.
-                    If WinPantallaSeleccionar(CType(casillaTexto, Control), "{Codigo},{Nombre}", "",
+                    If WinPantallaSeleccionar(casillaTexto, "{Codigo},{Nombre}", "",
                                          multiseleccion, texto, "{CampoCodigo}", False, t, "") = DialogResult.OK Then
                         ' Only the first selected row is read, even when multiseleccion is
                         ' True.

@@ -53,7 +53,7 @@ Partial Public Class __Core
                     ' units. The division is floating point, so nothing is truncated. Example:
                     ' 1000 units, 500 kg, 400 produced gives 200 kg.
                     If Unidades <> 0 Then
-                        kgProd = CInt(UnidadesProd) / Unidades * peso_kg
+                        kgProd = UnidadesProd / Unidades * peso_kg
                     End If
 
 

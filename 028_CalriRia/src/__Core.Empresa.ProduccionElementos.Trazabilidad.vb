@@ -98,7 +98,7 @@ Partial Public Class __Core
                 Else
                     ret.FechaDes = Nothing
                 End If
-                If CStr(dr("Origen").ToString) = "Matanza" Then
+                If dr("Origen").ToString = "Matanza" Then
                     ret.LoteMat = dr("Lote2Origen").ToString
                     If ret.LoteMat = "" Then ret.LoteMat = dr("LoteOrigen").ToString
                 Else
