@@ -190,8 +190,7 @@ Partial Public Class __Core
                     Dim idContrato As Integer
                     Dim idPed As String
                     Dim form As FMaestro = Nothing
-                    Dim sender1 As Object = sender
-                    idContrato = DimeIdContrato(sender1, form)
+                    idContrato = DimeIdContrato(sender, form)
                     If idContrato <= 0 Then Exit Sub
 
                     idPed = GenerarPedido(idContrato)

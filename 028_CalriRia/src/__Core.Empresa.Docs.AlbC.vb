@@ -249,8 +249,7 @@ Partial Public Class __Core
                                 Return ""
                             Else
                                 ' When several notes match, only the first value returned is used.
-                                Dim pedido As String = Valores(0).ToString
-                                Return pedido
+                                Return Valores(0).ToString
                             End If
                         Else
                             Return ""

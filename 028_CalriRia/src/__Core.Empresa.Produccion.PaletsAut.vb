@@ -278,8 +278,7 @@ Partial Public Class __Core
                     Dim t = _DB.DataTable(sqlSelect)
                     If t Is Nothing OrElse t.Rows.Count = 0 Then Return Nothing
                     Dim IdPalet = _DB.A_Integer(t.Rows(0)("IdPalet"))
-                    Dim datos = CargarDatos(IdPalet)
-                    Return datos
+                    Return CargarDatos(IdPalet)
                 End Function
                 Private Function BuscarPaletComplementario(palet1 As DatosPalet) As Boolean
                     'Extraigo el nº de cajas que me faltan

@@ -376,9 +376,7 @@ Partial Public Class __Core
                 If id.Length > 8 AndAlso id.Substring(0, 2) = "00" AndAlso (id.Substring(3, 6) = "843602" OrElse id.Length = 9) Then
                     'ES UN SSCC DE MELVAVEL
                     If _core.Sistema.Empresa.EsMELVAVEL Then
-                        Dim Palet As String = _core.SGI.LeerPalet(id, "", Date.MinValue)
-
-                        Return Palet
+                        Return _core.SGI.LeerPalet(id, "", Date.MinValue)
                     End If
                 End If
                 ' Codes that do not match, or a company that is not flagged, return the input

@@ -233,8 +233,7 @@ Partial Public Class __Core
                     If Not noComprobarSiYaEstabaAsignado Then
                         ' With ComprPaletAsignado on, an id already on the same pallet succeeds
                         ' without a write. An id on another pallet is refused.
-                        Dim m As Boolean = CBool(_core.ParametroConfiguracion("ComprPaletAsignado").A_Integer)
-                        If m Then
+                        If CBool(_core.ParametroConfiguracion("ComprPaletAsignado").A_Integer) Then
                             Dim v = ValorCampo_s(id, "COD_PALET")
                             If Not v = "" Then
                                 If v = sscc Then
@@ -553,8 +552,7 @@ Partial Public Class __Core
                             If r Is Nothing Then
                                 Return Id
                             Else
-                                Dim idr As String = r(0).ToString
-                                Return idr
+                                Return r(0).ToString
                             End If
                         Else
                             Return Id

@@ -180,8 +180,7 @@ Partial Public Class __Core
 					If EsCompra Then SSQL &= " Compra=1" Else SSQL &= " Venta=1"
 					' TipoFra breaks ties between types that share the same Orden.
 					SSQL &= " ORDER BY Orden,TipoFra"
-					Dim ok As Boolean = StrLookup.CargarFuncionesSeleccion("", "TipoFra", "Descripcion", _DB, SSQL, "", True, "##MantenerValor##", -1, True)
-					Return ok
+					Return StrLookup.CargarFuncionesSeleccion("", "TipoFra", "Descripcion", _DB, SSQL, "", True, "##MantenerValor##", -1, True)
 				Catch ex As Exception
 					SW.Util.MostrarError(ex)
 					Return False

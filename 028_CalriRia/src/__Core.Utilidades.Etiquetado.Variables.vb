@@ -510,8 +510,7 @@ Partial Public Class __Core
                                     If parametros <> "" Then
                                         If esfecha Then
                                             If IsDate(valor) Then
-                                                Dim aa As String = parametros.ToUpper
-                                                Select Case aa
+                                                Select Case parametros.ToUpper
                                                     Case "SQL", "SQL_SH"
                                                         valor = _core.dbE.SQL.A_Fecha(CDate(valor), False)
                                                     Case "SQL_CH"
@@ -522,8 +521,7 @@ Partial Public Class __Core
                                             End If
                                         ElseIf esnumero Then
                                             If IsNumeric(valor) Then
-                                                Dim aa As String = parametros.ToUpper
-                                                Select Case aa
+                                                Select Case parametros.ToUpper
                                                     Case "SQL"
                                                         valor = _core.dbE.SQL.A_Numero(CDbl(valor))
                                                     Case Else

@@ -686,8 +686,7 @@ Partial Public Class __Core
                             ' An empty format covers a missing code, empty content with a missing
                             ' file, and an error during the lookup.
                             If FormatoEti = "" Then
-                                Dim resu As String = "FORMATO INCORRECTO"
-                                MsgBox(resu)
+                                MsgBox("FORMATO INCORRECTO")
                                 LabelEtiqueta.Text = ""
                                 Return False
                             Else
