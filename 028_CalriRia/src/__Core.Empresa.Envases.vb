@@ -427,20 +427,20 @@ Partial Public Class __Core
                 Try
                     Dim cond As String = ""
                     Dim FilaActual As DataRow = Nothing
-                    Dim kk As Form = Nothing
+                    Dim formPadre As Form = Nothing
                     ' Errors while reading the current form are swallowed. The lines window then
                     ' opens with no parent and no filter, which means all lines.
                     Try
-                        Dim ss As BarManager = sender
-                        Dim mm As FMaestro = ss.Form
-                        kk = mm.MdiParent
-                        FilaActual = mm.FilaActual()
+                        Dim manager As BarManager = sender
+                        Dim formMaestro As FMaestro = manager.Form
+                        formPadre = formMaestro.MdiParent
+                        FilaActual = formMaestro.FilaActual()
                         ' Without a current row the condition stays empty and no filter is
                         ' applied.
-                        If FilaActual IsNot Nothing Then cond = mm.CondicionFilaActual(False)
+                        If FilaActual IsNot Nothing Then cond = formMaestro.CondicionFilaActual(False)
                     Catch ex2 As Exception
                     End Try
-                    _LiqLin.WinPantallaMaestro(kk, cond)
+                    _LiqLin.WinPantallaMaestro(formPadre, cond)
                 Catch ex As Exception
                     MostrarError(ex, "")
                 End Try
@@ -448,14 +448,14 @@ Partial Public Class __Core
 
             Private Sub BBI_Tipos_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
                 Try
-                    Dim kk As Form = Nothing
+                    Dim formPadre As Form = Nothing
                     Try
-                        Dim ss As BarManager = sender
-                        Dim mm As FMaestro = ss.Form
-                        kk = mm.MdiParent
+                        Dim manager As BarManager = sender
+                        Dim formMaestro As FMaestro = manager.Form
+                        formPadre = formMaestro.MdiParent
                     Catch ex2 As Exception
                     End Try
-                    _LiqTipos.WinPantallaMaestro(kk, "")
+                    _LiqTipos.WinPantallaMaestro(formPadre, "")
                 Catch ex As Exception
                     MostrarError(ex, "")
                 End Try

@@ -448,7 +448,7 @@ Partial Public Class __Core
                     If IsDate(dr("FechaEntrega")) Then fecha = CDate(dr("FechaEntrega")) Else fecha = Now
                     Dim codPedido As String = dr("CodPedido").ToString
                     Dim lineaPedido As Integer = _DB.A_Integer(dr("LineaPedido"))
-                    Dim oal As __Empresa.__Producto.EvdebexExpedicion = prod.Expedicion(codPedido, lineaPedido)
+                    Dim datosExpedicion As __Empresa.__Producto.EvdebexExpedicion = prod.Expedicion(codPedido, lineaPedido)
                     Dim predeter_OAR As __Empresa.__Producto.EvdebexArticulo = prod.Articulo(codArticulo, cliente, centro)
                     Dim u = _core.ParametroConfiguracion("UbicacionPT")
                     Dim linea As String = dr("LineaProduccion").ToString
@@ -477,7 +477,7 @@ Partial Public Class __Core
                     If IsNumeric(lote2) Then lote = CLng(lote2)
                     observa = ""
                     Dim receta = _core.ParametroConfiguracion("PA_RecetaEnfardado")
-                    Dim idRegistro = prod.NuevoPaletCYE(linea, fechaEnvasado, oal, predeter_OAR, cajasProd, unidadesProd, op, ot, lote, u, sacarEtiqueta, receta, observa, noMarcarProduccionEnLaPlanificacion, idPalet)
+                    Dim idRegistro = prod.NuevoPaletCYE(linea, fechaEnvasado, datosExpedicion, predeter_OAR, cajasProd, unidadesProd, op, ot, lote, u, sacarEtiqueta, receta, observa, noMarcarProduccionEnLaPlanificacion, idPalet)
 
                     ' An empty id from NuevoPaletCYE means no record was created.
                     If idRegistro <> "" Then

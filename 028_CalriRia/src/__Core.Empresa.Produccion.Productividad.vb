@@ -31,14 +31,14 @@ Partial Public Class __Core
                             ' example, 2 operators with 10 Ud and 7 kg gives 5 Ud and 3.5 kg each.
                             ' A split of 10 Ud among 3 operators gives a repeating decimal, so the
                             ' stored shares may not add back to exactly 10.
-                            Dim uba As Integer = Operarios.GetUpperBound(0) + 1
+                            Dim numOperarios As Integer = Operarios.GetUpperBound(0) + 1
                             Dim ok As Boolean = True
-                            For n As Integer = 0 To uba - 1
+                            For n As Integer = 0 To numOperarios - 1
                                 ' OperariosPerfiles is indexed in parallel with Operarios and must
                                 ' have at least as many entries. A shorter array throws part-way
                                 ' through, after some rows are already written, and the method
                                 ' returns False.
-                                If Not Registrar(Operarios(n), OperariosPerfiles(n), Proceso, IdElemento, CodArticulo, Ud / uba, PesoKg / uba) Then ok = False
+                                If Not Registrar(Operarios(n), OperariosPerfiles(n), Proceso, IdElemento, CodArticulo, Ud / numOperarios, PesoKg / numOperarios) Then ok = False
                             Next
                             Return ok
                         End If

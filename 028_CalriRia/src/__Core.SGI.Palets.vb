@@ -160,7 +160,7 @@ Partial Public Class __Core
                             Dim numCajas As Integer = A_Integer_O(dtRow("NumCajas"))
                             Dim numBarquetas As Integer = A_Integer_O(dtRow("NumBarquetas"))
 
-                            Dim pais_orrigen As String = ""
+                            Dim pais_origen As String = ""
                             Dim pais_crianza As String = ""
                             Dim pais_despiece As String = ""
                             Dim pais_matanza As String = ""
@@ -173,7 +173,7 @@ Partial Public Class __Core
                             ' When DimeDatosLote succeeds, its dates and countries are used and
                             ' the row's own values are ignored.
                             If _core.SGI.DimeDatosLote(lote,
-                                                       codArticulo, fechaProd, pais_orrigen, pais_crianza, pais_matanza,
+                                                       codArticulo, fechaProd, pais_origen, pais_crianza, pais_matanza,
                                                        numera_matanza, pais_despiece, numera_despiece, fechaMat, fechaEnv) Then
 
                             Else
@@ -191,7 +191,7 @@ Partial Public Class __Core
                                     End If
                                 End If
 
-                                pais_orrigen = dtRow("PaisOrigen").ToString
+                                pais_origen = dtRow("PaisOrigen").ToString
 
                                 pais_crianza = dtRow("PaisCrianza").ToString
 
@@ -231,7 +231,7 @@ Partial Public Class __Core
                                                       "PAIS_ORIGEN", "PAIS_CRIANZA", "PAIS_DESPIECE", "NRS_DESPIECE",
                                                       "PAIS_SACRIFICIO", "NRS_MATADERO"}
                             Dim Valores As Object() = {oTrazab, sgi,
-                                                       pais_orrigen, pais_crianza, pais_despiece, numera_despiece,
+                                                       pais_origen, pais_crianza, pais_despiece, numera_despiece,
                                                       pais_matanza, numera_matanza}
 
                             ' FECHA_MATANZA is passed only when there is a slaughter date.

@@ -163,11 +163,11 @@ Partial Public Class __Core
                     ' {FECHA+30_J} gives the three-digit Julian day 30 days later.
                     While InStr(FormatoEti, "{" & CampoFecha & "+") > 0
                         cont += 1
-                        Dim varquedebememtro As String
+                        Dim textoVariable As String
                         Dim numdias As String
                         Dim formatofecha As String
                         Dim dias As Double
-                        varquedebememtro = ""
+                        textoVariable = ""
                         formatofecha = ""
                         numdias = ""
                         Dim j As Integer
@@ -211,15 +211,15 @@ Partial Public Class __Core
                                         Fecha2 = Format(fechadt, formatofecha)
                                 End Select
                                 If Not IsDate(Fecha) Then Fecha2 = ""
-                                FormatoEti = FormatoEti.Replace("{" & CampoFecha & "+" & varquedebememtro & "}", Fecha2)
+                                FormatoEti = FormatoEti.Replace("{" & CampoFecha & "+" & textoVariable & "}", Fecha2)
                                 Exit While
                             Else
                                 If car = "_" Then
-                                    varquedebememtro = varquedebememtro & car
+                                    textoVariable = textoVariable & car
                                     Continue While
                                 Else
-                                    varquedebememtro = varquedebememtro & car
-                                    If InStr(varquedebememtro, "_") > 0 Then
+                                    textoVariable = textoVariable & car
+                                    If InStr(textoVariable, "_") > 0 Then
                                         formatofecha = formatofecha & car
                                     Else
                                         numdias = numdias & car
@@ -478,16 +478,16 @@ Partial Public Class __Core
                             cont += 1
                             Dim valor As String = ""
                             Dim contenido As String = Etiqueta.STR_TextoEntreTexto(Prefijo, "~", 0)
-                            Dim kk As String = contenido
-                            If kk <> "" Then
-                                While InStr(kk, "::") > 0
+                            Dim resto As String = contenido
+                            If resto <> "" Then
+                                While InStr(resto, "::") > 0
                                     ' Doubled colons are hidden as "@@-@@" so splitting on ":"
                                     ' skips them, and are restored in the text and the format.
-                                    kk = kk.Replace("::", "@@-@@")
+                                    resto = resto.Replace("::", "@@-@@")
                                 End While
-                                Dim Texto As String = SL.Datos.VCad(kk, ":")
-                                Dim ValorDefecto As String = SL.Datos.VCad(kk, ":")
-                                Dim parametros As String = kk
+                                Dim Texto As String = SL.Datos.VCad(resto, ":")
+                                Dim ValorDefecto As String = SL.Datos.VCad(resto, ":")
+                                Dim parametros As String = resto
                                 While InStr(Texto, "@@-@@") > 0
                                     Texto = Texto.Replace("@@-@@", ":")
                                 End While
