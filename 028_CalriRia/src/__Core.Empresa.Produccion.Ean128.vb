@@ -142,7 +142,7 @@ Partial Public Class __Core
                             CodifEan128 = CodifEan128.Substring(2)
                             Dim NumChar = 0
                             Select Case Ia
-                                Case "00" : NumChar = 18
+                                Case "00" : NumChar = NumLong_SSCC
                                 Case "10" : NumChar = 0
                                 Case "01", "02" : NumChar = 14
                                 Case "11", "13", "15" : NumChar = 6
@@ -359,7 +359,7 @@ Partial Public Class __Core
                             ' "202403150000012345", and that value is used to look up the
                             ' pallet holding the box. Without a readable date the padded value
                             ' is returned as it is.
-                            If SSCC.Length = 18 AndAlso SSCC.Substring(0, 8) = "00000000" AndAlso IsDate(respFecha) Then
+                            If SSCC.Length = NumLong_SSCC AndAlso SSCC.Substring(0, 8) = "00000000" AndAlso IsDate(respFecha) Then
                                 SSCC = Format(CDate(respFecha), "yyyyMMdd") & SSCC.Substring(8)
                                 'Buscamos un Pale con esta caja
                                 Dim IdPale = _core.Empresa.ProduccionElementos.IdDadoPale(SSCC, False, True)
