@@ -383,7 +383,7 @@ Partial Public Class __Core
             Public Sub New(core_ As __Core)
                 MyBase.New(core_.Conexion, "Cuarteos",
                            __Maestro.Crear_DD("TB_ART_CUARTEO", "CUART", "Id", "ArticuloPadre,ArticuloHijo1,ArticuloHijo2", "Nombre", "UsuarioCrea", "FechaCrea", "UsuarioModifica",
-                                     "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, CType(7, TipoArchivoAutonumerico)),
+                                     "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 7),
                            "Cuarteos", 300, 0)
                 _core = core_
             End Sub
@@ -541,7 +541,7 @@ Partial Public Class __Core
             Sub New(core_ As __Core)
                 MyBase.New(core_.Conexion, "Despieces",
                            __Maestro.Crear_DD("TB_DESPIECES", "D", "", "Cod_Despiece", "Descripcion", "UsuarioCrea", "FechaCrea", "UsuarioModifica",
-                                     "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, CType(6, TipoArchivoAutonumerico)),
+                                     "FechaModifica", "UsuarioAnulacion", "FechaAnulacion", "Observacion", True, 6),
                            "Despieces", 300)
                 _core = core_
             End Sub
