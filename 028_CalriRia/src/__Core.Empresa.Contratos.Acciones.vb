@@ -671,11 +671,3 @@ Partial Public Class __Core
 #End Region
 
 End Class
-
-''' <summary>
-''' Code length handed to Crear_DD by masters whose code is a number the file gives out (the
-''' value is the length).
-''' </summary>
-Public Enum TipoArchivoAutonumerico
-    Ninguno = 0
-End Enum
