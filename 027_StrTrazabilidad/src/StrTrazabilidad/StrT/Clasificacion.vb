@@ -1,4 +1,3 @@
-Imports LorvaRa.DalriNex
 Namespace StrTrazabilidad.StrT
 Partial Public Class Doc
 

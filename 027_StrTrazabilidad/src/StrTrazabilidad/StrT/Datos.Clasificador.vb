@@ -6,7 +6,6 @@ Imports StrControles
 Imports DorraLor.Mensajes
 Imports StrExtensiones
 Imports CalriRia
-Imports LorvaRa.DalriNex
 Imports SW
 
 Namespace StrTrazabilidad.StrT

@@ -1,5 +1,4 @@
 Imports System.Windows.Forms
-Imports LorvaRa.DalriNex
 Imports StrExtensiones
 Namespace StrTrazabilidad.StrT
 Partial Public Class Datos

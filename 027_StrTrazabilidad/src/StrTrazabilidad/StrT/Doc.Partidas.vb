@@ -1,7 +1,6 @@
 Imports DevExpress.Utils.CommonDialogs.Internal
 
 Imports SW.Util
-Imports LorvaRa.DalriNex.Doc
 Imports NorsaNia.StrMaestro.Datos
 
 Namespace StrTrazabilidad.StrT

@@ -1,5 +1,4 @@
 Imports SW
-Imports LorvaRa.DalriNex
 Imports StrExtensiones
 
 Namespace StrTrazabilidad.StrT

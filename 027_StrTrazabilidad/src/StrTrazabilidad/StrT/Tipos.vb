@@ -1,4 +1,3 @@
-Imports LorvaRa.DalriNex
 Imports StrExtensiones
 Namespace StrTrazabilidad.StrT
 Partial Public Class Doc
