@@ -209,7 +209,7 @@ Partial Public Class Doc
                         ' "X" becomes "X-" plus 14 digits (yyyyMMddHHmmss) plus ".txt". The name
                         ' has one-second resolution, so File.Move throws if a file with that name
                         ' already exists.
-                        System.IO.File.Move(archivoCab, archivoCab & "-" & CStr(Format(Now, "yyyyMMddHHmmss")) & ".txt")
+                        System.IO.File.Move(archivoCab, archivoCab & "-" & Format(Now, "yyyyMMddHHmmss") & ".txt")
                         Return nOK
                     Else
                         Throw New Exception("Hubo errores guardando " & nError & " cabeceras")
@@ -249,7 +249,7 @@ Partial Public Class Doc
                     ' renamed and returns 0.
                     If nError = 0 Then
                         SL.Sistema.Pausa(PausaAntesDeRenombrar)
-                        System.IO.File.Move(archivoEmb, archivoEmb & "-" & CStr(Format(Now, "yyyyMMddHHmmss")) & ".txt")
+                        System.IO.File.Move(archivoEmb, archivoEmb & "-" & Format(Now, "yyyyMMddHHmmss") & ".txt")
                         Return nOK
                     Else
                         Throw New Exception("Hubo errores guardando " & nError & " líneas de embalajes")
@@ -288,7 +288,7 @@ Partial Public Class Doc
                         SL.Sistema.Pausa(PausaAntesDeRenombrar)
                         ' No "-" separates the name from the timestamp here, so "X" becomes "X"
                         ' plus 14 digits plus ".txt".
-                        System.IO.File.Move(archivoMar, archivoMar & CStr(Format(Now, "yyyyMMddHHmmss")) & ".txt")
+                        System.IO.File.Move(archivoMar, archivoMar & Format(Now, "yyyyMMddHHmmss") & ".txt")
                         Return nOK
                     Else
                         Throw New Exception("Hubo errores guardando " & nError & " lineas de marcas")
@@ -338,10 +338,10 @@ Partial Public Class Doc
                         ' If the first rename fails, it is retried once after 2 seconds with a
                         ' fresh timestamp. A second failure propagates to the caller.
                         Try
-                            System.IO.File.Move(archivoObs, archivoObs & "-" & CStr(Format(Now, "yyyyMMddHHmmss")) & ".txt")
+                            System.IO.File.Move(archivoObs, archivoObs & "-" & Format(Now, "yyyyMMddHHmmss") & ".txt")
                         Catch ex As Exception
                             SL.Sistema.Pausa(2000)
-                            System.IO.File.Move(archivoObs, archivoObs & "-" & CStr(Format(Now, "yyyyMMddHHmmss")) & ".txt")
+                            System.IO.File.Move(archivoObs, archivoObs & "-" & Format(Now, "yyyyMMddHHmmss") & ".txt")
 
                         End Try
                         Return nOK
@@ -382,7 +382,7 @@ Partial Public Class Doc
                     ' Otherwise the file is left unrenamed and an exception is raised.
                     If nOK > 0 And nError = 0 Then
                         SL.Sistema.Pausa(PausaAntesDeRenombrar)
-                        System.IO.File.Move(archivoLin, archivoLin & "-" & CStr(Format(Now, "yyyyMMddHHmmss")) & ".txt")
+                        System.IO.File.Move(archivoLin, archivoLin & "-" & Format(Now, "yyyyMMddHHmmss") & ".txt")
                         Return nOK
                     Else
                         Throw New Exception("Hubo errores guardando " & nError & " líneas")
@@ -421,7 +421,7 @@ Partial Public Class Doc
 
                     If nError = 0 Then
                         SL.Sistema.Pausa(PausaAntesDeRenombrar)
-                        System.IO.File.Move(archivoCan, archivoCan & "-" & CStr(Format(Now, "yyyyMMddHHmmss")) & ".txt")
+                        System.IO.File.Move(archivoCan, archivoCan & "-" & Format(Now, "yyyyMMddHHmmss") & ".txt")
                         Return nOK
                     Else
                         Throw New Exception("Hubo errores guardando " & nError & " líneas de detalles de cantidad")
