@@ -248,17 +248,17 @@ error1:
 					Dim RespuestaCab As String = ""
 					Dim RespuestaLin As String = ""
 					Dim RespuestaVto As String = ""
-					Dim pipo As String = ""
+					Dim PrefijoTipo As String = ""
 
 					If EsCompra Then
-						pipo = "FC"
+						PrefijoTipo = "FC"
 						RespuestaVto = "TB_FRAC_VENC"
 						RespuestaCab = "TB_CABFACTC"
 						RespuestaLin = "TB_LINFACTC"
 						RespuestaRes = "TB_RESFACTC"
 						RespuestaObs = "TB_FACTC_OBS"
 					Else
-						pipo = "FV"
+						PrefijoTipo = "FV"
 						RespuestaCab = "TB_CABFACT"
 						RespuestaLin = "TB_LINFACT"
 						RespuestaRes = "TB_RESFACT"
@@ -268,7 +268,7 @@ error1:
 
 					''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
-					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & pipo & "-C'")
+					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & PrefijoTipo & "-C'")
 					' With no header entry for the year, the default names are returned with True.
 					' O comes back empty because RespuestaObs was overwritten by the lookup.
 					If RespuestaObs <> "" Then
@@ -284,7 +284,7 @@ error1:
 
 					''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
-					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & pipo & "-L'")
+					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & PrefijoTipo & "-L'")
 					' Once a header entry exists, the lines, summary and observation entries are
 					' required. The due-date entry is optional and keeps its default.
 					If RespuestaObs <> "" Then
@@ -296,7 +296,7 @@ error1:
 
 					''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
-					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & pipo & "-R'")
+					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & PrefijoTipo & "-R'")
 					If RespuestaObs <> "" Then
 						RespuestaRes = RespuestaObs
 					Else
@@ -306,12 +306,12 @@ error1:
 
 					''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
-					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & pipo & "-V'")
+					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & PrefijoTipo & "-V'")
 					If RespuestaObs <> "" Then RespuestaVto = RespuestaObs
 
 					''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
-					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & pipo & "-O'")
+					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & PrefijoTipo & "-O'")
 					If RespuestaObs <> "" Then
 						O = RespuestaObs
 						R = RespuestaRes
