@@ -245,7 +245,6 @@ Partial Public Class Doc
 							End If
 							'--Datos Líneas
 							Dim CodIvaLin As String = FilaLin(17).ToString, ValorCodIvaLin As String = CodIvaLin
-							'Novedad 16.08.2016 #1173
 							ValorCodIvaLin = VCad(ValorCodIvaLin, "-").Trim.ToUpper
 							' Only "C" or "F" is passed on as the line's VAT value. Anything else
 							' is sent as blank.
