@@ -276,14 +276,14 @@ Namespace StrTrazabilidad.StrT
             Public Shared Function PantallaEtiquetasExpedicion(Optional ByRef Padre As System.Windows.Forms.Form = Nothing) As Boolean
                 Try
 
-                    Dim flau As New FExpeSalaEti
+                    Dim Formulario As New FExpeSalaEti
 
                     If Padre Is Nothing Then
-                        flau.ShowDialog()
-                        flau.Dispose()
+                        Formulario.ShowDialog()
+                        Formulario.Dispose()
                     Else
-                        flau.MdiParent = Padre
-                        flau.Show()
+                        Formulario.MdiParent = Padre
+                        Formulario.Show()
                     End If
                     Return True
 
