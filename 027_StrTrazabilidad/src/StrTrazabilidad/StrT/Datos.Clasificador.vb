@@ -517,8 +517,7 @@ Partial Public Class Datos
         Public Shared Function Seleccionar(Optional ByVal CasillaTexto As TextBox = Nothing, Optional ByVal Multiseleccion As Boolean = False) As String
             Try
                 Dim Dato As String = ""
-                Dim Valor As String = _ST.Core.Utilidades.Seleccionar(CasillaTexto, "ClasePeso,Descripcion", "TB_CLASES_PESO", "", "", "ClasePeso", "SELECCIONE CLASE DE PESO", Multiseleccion, Nothing, Dato)
-                Return Valor
+                Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "ClasePeso,Descripcion", "TB_CLASES_PESO", "", "", "ClasePeso", "SELECCIONE CLASE DE PESO", Multiseleccion, Nothing, Dato)
             Catch ex As Exception
                 Util.MostrarError(ex, "")
                 Return ""
@@ -561,8 +560,7 @@ Partial Public Class Datos
         Public Shared Function Seleccionar(Optional ByVal CasillaTexto As TextBox = Nothing, Optional ByVal Multiseleccion As Boolean = False) As String
             Try
                 Dim Dato As String = ""
-                Dim Valor As String = _ST.Core.Utilidades.Seleccionar(CasillaTexto, "CODIGO,DESCRIPCION,TIPO_FRA,DIRECCION_FRA", "TB_TIPOS_FACT", "", "", "CODIGO", "Tipo de facturación", Multiseleccion, Nothing, Dato)
-                Return Valor
+                Return _ST.Core.Utilidades.Seleccionar(CasillaTexto, "CODIGO,DESCRIPCION,TIPO_FRA,DIRECCION_FRA", "TB_TIPOS_FACT", "", "", "CODIGO", "Tipo de facturación", Multiseleccion, Nothing, Dato)
             Catch ex As Exception
                 Util.MostrarError(ex, "")
                 Return ""

@@ -138,8 +138,7 @@ Partial Public Class Datos
                 Sql = "SELECT MEDIO_PAGO FROM TB_FPAGO_LIN"
                 Sql &= " WHERE FORMA_PAGO=" & _Sesion.Db.SQL.PonComillas(FormaPago)
                 Sql &= " AND LINEA=" & Linea
-                Dim Resultado As String = _Sesion.Db.DimeValorCampo(Sql)
-                Return Resultado
+                Return _Sesion.Db.DimeValorCampo(Sql)
             Catch ex As System.Exception
                 SW.Util.MostrarError(ex)
                 Return ""

@@ -16,8 +16,7 @@ Partial Public Class Operaciones
         Public Shared Function DimeDatos(ByVal Parte As String, ByVal Campos As String) As Object()
             Try
                 Dim sql As String = "SELECT " & Campos & " FROM TB_PARTES WHERE PARTE=" & _Sesion.Db.SQL.PonComillas(Parte)
-                Dim RespArray As Object() = _Sesion.Db.DimeValorCampos(sql)
-                Return RespArray
+                Return _Sesion.Db.DimeValorCampos(sql)
             Catch ex As Exception
                 Util.MostrarError(ex, "")
                 Return Nothing

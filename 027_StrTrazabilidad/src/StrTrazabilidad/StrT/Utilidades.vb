@@ -807,8 +807,7 @@ Friend Class Utilidades
                 ' "    12-Lotes" gives 12. Text of 5 characters or fewer gives 0, and a
                 ' non-numeric prefix shows an error and gives 0.
                 FiltroSeleccionado = FiltroSeleccionado.Substring(0, 6).Trim
-                Dim Id As Integer = CInt(FiltroSeleccionado)
-                Return Id
+                Return CInt(FiltroSeleccionado)
             Catch ex As Exception
                 MostrarError(ex, "")
             End Try
