@@ -8,8 +8,8 @@ Namespace StrTrazabilidad.StrT
             ''' Nombre del campo "Terceros internos"
             ''' </summary>
             ''' <remarks></remarks>
-            Private Shared dz As String
-            Private Shared ea As String
+            Private Shared DescripcionTerceroInterno As String
+            Private Shared ObservacionTerceroInterno As String
 
             ''' <summary>
             ''' Sustituye en la cuenta las posiciones marcadas con 'T' por el código del tercero
@@ -393,23 +393,23 @@ Namespace StrTrazabilidad.StrT
             ''' <remarks></remarks>
             Private Shared Function NombreCampoTerceroInterno(Optional ByRef Observacion As String = "") As String
                 Try
-                    If Not dz = "" Then
-                        Observacion = ea
+                    If Not DescripcionTerceroInterno = "" Then
+                        Observacion = ObservacionTerceroInterno
                     Else
                         Try
                             ' A failure reading the dictionary is ignored. The default label set
                             ' below is then used and cached.
                             With _Sesion.Db.Diccionario.DimeCampo("ARTICULOS", "TERCERO_INTERNO")
-                                dz = .Descripcion
-                                ea = .Observacion
-                                Observacion = ea
+                                DescripcionTerceroInterno = .Descripcion
+                                ObservacionTerceroInterno = .Observacion
+                                Observacion = ObservacionTerceroInterno
                             End With
                         Catch
                         End Try
                     End If
 
-                    If dz = "" Then dz = "Terc.Interno"
-                    Return dz
+                    If DescripcionTerceroInterno = "" Then DescripcionTerceroInterno = "Terc.Interno"
+                    Return DescripcionTerceroInterno
                 Catch
                     ' If anything above fails, fixed texts are returned for both the name and the
                     ' observation.
