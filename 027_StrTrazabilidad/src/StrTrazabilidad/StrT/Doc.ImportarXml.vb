@@ -2,7 +2,6 @@ Imports System.IO
 Imports StrTrazabilidad.StrT
 Imports System.Xml
 Imports CalriRia
-Imports StrTrazabilidad.StrT.Elemento
 Imports StrExtensiones
 Namespace StrTrazabilidad.StrT
 'Modulo para la gestión de documentos
