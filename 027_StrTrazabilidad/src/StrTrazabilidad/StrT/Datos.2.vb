@@ -1,5 +1,0 @@
-Namespace StrTrazabilidad.StrT
-Partial Public Class Datos
-
-End Class
-End Namespace
