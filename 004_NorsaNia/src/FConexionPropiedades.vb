@@ -53,7 +53,7 @@ Public Class FConexionPropiedades
 
             LEsAdministrador.Text += _cnx.Identificacion.Usuario.Administrador.ToString
 
-            LIdioma.Text += CStr(_cnx.Idioma)
+            LIdioma.Text += _cnx.Idioma
 
             LTipo.Text = _cnx.TipoConexion(__Conexion.BasesDeDatos.Principal).ToString
 

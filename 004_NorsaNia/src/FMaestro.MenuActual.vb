@@ -70,7 +70,7 @@ Partial Public Class FMaestro
     Private Sub BBI_Informes_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
         ' Static keeps its value across calls on this form instance, so the explanation below is
         ' shown only on the first click per instance.
-        Static RefreshFlag As Boolean
+        Static explicacionMostrada As Boolean
         Try
             If Z_Maestro Is Nothing Then
                 MsgBox("Maestro no definido")
@@ -103,11 +103,11 @@ Partial Public Class FMaestro
             Dim strcomentario = "En propiedades del maestro, indique el maestro asociado al informe:" & vbCrLf &
                     Z_Maestro.NombreMaestro & "  ... para un informe de un registro de " & nombreSingular & vbCrLf &
                     "Lista:" & Z_Maestro.NombreMaestro & "  ... para un informe de una lista de " & nombreMaestro
-            If Not RefreshFlag Then
+            If Not explicacionMostrada Then
                 ' The explanation is shown before report setup opens, so it is read before the
                 ' setup window appears.
                 MsgBox(strcomentario)
-                RefreshFlag = True
+                explicacionMostrada = True
             End If
             _maestro.WinDefinirStrInformes("", formularioPadre)
         Catch ex As Exception
