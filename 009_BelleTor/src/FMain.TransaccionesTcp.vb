@@ -90,9 +90,9 @@ Partial Public Class FMain
         End Try
     End Sub
     Private Sub BPrueba_Click(sender As Object, e As EventArgs) Handles BPrueba.Click
-        Dim dadf As New SW.FListaMensajes
-        dadf.NuevaLinea("Hola")
-        dadf.ShowDialog()
+        Dim listaMensajes As New SW.FListaMensajes
+        listaMensajes.NuevaLinea("Hola")
+        listaMensajes.ShowDialog()
     End Sub
 
 
