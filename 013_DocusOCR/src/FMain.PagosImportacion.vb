@@ -251,17 +251,17 @@ Partial Public Class FMain
     Private Sub ImportarBuzonArticulosMenuItem_Click(sender As Object, e As EventArgs) Handles ImportarBuzonArticulosMenuItem.Click
         ' Cancel leaves before any import. Yes imports only new articles. No imports all of them
         ' and overwrites existing data.
-        Dim Soloil As Boolean
+        Dim soloNuevos As Boolean
         Try
             Select Case MsgBox("¿Sólo nuevos artículos?" & vbCrLf & "·Pulse SI para importar sólo nuevos artículos" & vbCrLf & "·Pulse NO para importar todos los artículos, sobreescribiendo datos", MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Cancel
                     Exit Sub
                 Case MsgBoxResult.No
-                    Soloil = False
+                    soloNuevos = False
                 Case MsgBoxResult.Yes
-                    Soloil = True
+                    soloNuevos = True
             End Select
-            _nexusSession.ImportarBuzonArticulos(Soloil)
+            _nexusSession.ImportarBuzonArticulos(soloNuevos)
             SW.Util.DarMensaje("Finalizado Ok")
 
 
@@ -271,20 +271,20 @@ Partial Public Class FMain
     End Sub
 
     Private Sub ImportarBuzonClientesMenuItem_Click(sender As Object, e As EventArgs) Handles ImportarBuzonClientesMenuItem.Click
-        Dim Soloil As Boolean
+        Dim soloNuevos As Boolean
         Try
             Select Case MsgBox("¿Sólo nuevos clientes?" & vbCrLf & "·Pulse SI para importar sólo nuevos clientes" & vbCrLf & "·Pulse NO para importar todos los clientes, sobreescribiendo datos", MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Cancel
                     Exit Sub
                 Case MsgBoxResult.No
-                    Soloil = False
+                    soloNuevos = False
                 Case MsgBoxResult.Yes
-                    Soloil = True
+                    soloNuevos = True
             End Select
 
             ' The first argument is False for clients and True for suppliers, as the supplier
             ' handler shows.
-            _nexusSession.ImportarBuzonTerceros(False, Soloil)
+            _nexusSession.ImportarBuzonTerceros(False, soloNuevos)
             SW.Util.DarMensaje("Finalizado Ok")
 
 
@@ -302,18 +302,18 @@ Partial Public Class FMain
     End Sub
 
     Private Sub ImportarBuzonProveedoresMenuItem_Click(sender As Object, e As EventArgs) Handles ImportarBuzonProveedoresMenuItem.Click
-        Dim Soloil As Boolean
+        Dim soloNuevos As Boolean
         Try
             Select Case MsgBox("¿Sólo nuevos proveedores?" & vbCrLf & "·Pulse SI para importar sólo nuevos proveedores" & vbCrLf & "·Pulse NO para importar todos los proveedores, sobreescribiendo datos", MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Cancel
                     Exit Sub
                 Case MsgBoxResult.No
-                    Soloil = False
+                    soloNuevos = False
                 Case MsgBoxResult.Yes
-                    Soloil = True
+                    soloNuevos = True
             End Select
 
-            _nexusSession.ImportarBuzonTerceros(True, Soloil)
+            _nexusSession.ImportarBuzonTerceros(True, soloNuevos)
             SW.Util.DarMensaje("Finalizado Ok")
 
 
