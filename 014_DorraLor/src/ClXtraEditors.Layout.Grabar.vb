@@ -421,17 +421,17 @@ Partial Public Class ClXtraEditors
 
         Public Shared Function CopiaListado(ByRef Lista As DevExpress.XtraEditors.ListBoxControl) As Integer
             Try
-                Dim col_zx As Integer
+                Dim indice As Integer
                 Dim cadena As String = ""
-                Dim total_zx As Integer = Lista.Items.Count
-                For col_zx = 0 To total_zx - 1
+                Dim totalElementos As Integer = Lista.Items.Count
+                For indice = 0 To totalElementos - 1
                     ' Every item, including the last, is followed by CRLF.
-                    cadena += Lista.Items(col_zx).ToString + vbCrLf
+                    cadena += Lista.Items(indice).ToString + vbCrLf
                 Next
                 Sistema.CopiarTexto(cadena)
                 Util.DarMensaje("OK")
                 ' Returns the number of items copied. An empty list and a failure both return 0.
-                Return total_zx
+                Return totalElementos
             Catch ex As Exception
                 Util.MostrarError(ex)
                 Return 0
