@@ -435,7 +435,7 @@ Partial Public Class __Jornadas
 
                 ' HorasBolsa is overwritten on every run with the date's bank-hour total.
                 aFields = {"HorasBolsa", "TipoJornada", "Motivo", "TipoMotivo", "Errores"}
-                aValues = {dHorasBolsa, sTipoJornada, sMotivo, sTipoMotivo, DirectCast(oErrores.ToString, String)}
+                aValues = {dHorasBolsa, sTipoJornada, sMotivo, sTipoMotivo, oErrores.ToString}
 
                 Log.LogInfo(String.Format("{0} - Se actualizan los datos de la jornada del empleado {1} y fecha {2} (IdJornada = {3}): HorasBolsa = {4}, TipoJornada = {5}, Motivo = {6}, TipoMotivo = {7}",
                             sFunctionName,
