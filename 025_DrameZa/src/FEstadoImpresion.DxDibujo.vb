@@ -118,24 +118,24 @@ Partial Public Class FEstadoImpresion
         Return resp
     End Function
 
-    Private Sub kkkkk_CreatePageFooter(PS As PrintingSystem)
+    Private Sub CreatePageFooter(PS As PrintingSystem)
         Dim TextoPie As String = "Page {0} of {1}" 'de momento
         Dim PieFont As Font = New Font("Arial", 9)
         ' The default brick style set here stays on PS.Graph for everything drawn afterwards.
         PS.Graph.DefaultBrickStyle = New BrickStyle(BorderSide.None, 1, Color.Black, Color.Transparent, Color.Black, PieFont, New BrickStringFormat(StringAlignment.Center, StringAlignment.Center))
         ' Zero width together with AutoWidth lets each brick size itself to its text.
         Dim RectPie As RectangleF = New RectangleF(0, 0, 0, PieFont.Height + 2)
-        kkkkk_DrawBrick(PS, "PageInfoBrick", New Object(,) {{"PageInfo", PageInfo.NumberOfTotal}, {"Format", TextoPie}, {"Alignment", BrickAlignment.Far}, {"AutoWidth", True}}, RectPie)
-        kkkkk_DrawBrick(PS, "PageInfoBrick", New Object(,) {{"PageInfo", PageInfo.DateTime}, {"Alignment", BrickAlignment.Near}, {"AutoWidth", True}}, RectPie)
+        DrawBrick(PS, "PageInfoBrick", New Object(,) {{"PageInfo", PageInfo.NumberOfTotal}, {"Format", TextoPie}, {"Alignment", BrickAlignment.Far}, {"AutoWidth", True}}, RectPie)
+        DrawBrick(PS, "PageInfoBrick", New Object(,) {{"PageInfo", PageInfo.DateTime}, {"Alignment", BrickAlignment.Near}, {"AutoWidth", True}}, RectPie)
     End Sub
 
-    Private Function kkkkkk_DrawBrick(PS As PrintingSystem, typeName As String, rect As RectangleF) As IBrick
+    Private Function DrawBrick(PS As PrintingSystem, typeName As String, rect As RectangleF) As IBrick
         Dim brick As IBrick = PS.CreateBrick(typeName)
         ' The created brick must be a Brick for this cast to succeed.
         Return PS.Graph.DrawBrick(CType(brick, Brick), rect)
     End Function
 
-    Private Function kkkkk_DrawBrick(PS As PrintingSystem, typeName As String, properties(,) As Object, rect As RectangleF) As IBrick
+    Private Function DrawBrick(PS As PrintingSystem, typeName As String, properties(,) As Object, rect As RectangleF) As IBrick
         Dim brick As IBrick = PS.CreateBrick(typeName)
         brick.SetProperties(properties)
         Return PS.Graph.DrawBrick(CType(brick, Brick), rect)
