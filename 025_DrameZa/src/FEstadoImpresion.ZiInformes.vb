@@ -55,8 +55,8 @@ Partial Public Class FEstadoImpresion
         PInfo.Alignment = DevExpress.XtraPrinting.BrickAlignment.Far
         PInfo.AutoWidth = True
         gr.Modifier = DevExpress.XtraPrinting.BrickModifier.MarginalHeader
-        gr.BackColor = System.Drawing.Color.FromArgb(CType(CType(26, Byte), Integer), CType(CType(26, Byte), Integer), CType(CType(154, Byte), Integer))
-        gr.BorderColor = System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(2, Byte), Integer))
+        gr.BackColor = System.Drawing.Color.FromArgb(26, 26, 154)
+        gr.BorderColor = System.Drawing.Color.FromArgb(254, 202, 2)
 
 
         ' Adds a short text to the report page.
@@ -65,7 +65,7 @@ Partial Public Class FEstadoImpresion
         ' (d) borders of the placed brick.
         Dim s2 As String = "XtraPrinting Library"
         Dim tb As New DevExpress.XtraPrinting.TextBrick
-        tb = gr.DrawString(s2, System.Drawing.Color.FromArgb(CType(CType(67, Byte), Integer), CType(CType(145, Byte), Integer), CType(CType(252, Byte), Integer)), New System.Drawing.RectangleF(0.0!, 100.0!, 286.0!, 80.0!), DevExpress.XtraPrinting.BorderSide.All)
+        tb = gr.DrawString(s2, System.Drawing.Color.FromArgb(67, 145, 252), New System.Drawing.RectangleF(0.0!, 100.0!, 286.0!, 80.0!), DevExpress.XtraPrinting.BorderSide.All)
 
         ' Specifies the text's appearance.
         tb.Font = New System.Drawing.Font("Arial", 20.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle))
@@ -92,7 +92,7 @@ Partial Public Class FEstadoImpresion
         ' (d) borders of the placed brick.
         Dim s22 As String = "3ª página"
         Dim tb2 As New DevExpress.XtraPrinting.TextBrick
-        tb = gr.DrawString(s22, System.Drawing.Color.FromArgb(CType(CType(67, Byte), Integer), CType(CType(145, Byte), Integer), CType(CType(252, Byte), Integer)), New System.Drawing.RectangleF(0.0!, 503.0!, 286.0!, 80.0!), DevExpress.XtraPrinting.BorderSide.All)
+        tb = gr.DrawString(s22, System.Drawing.Color.FromArgb(67, 145, 252), New System.Drawing.RectangleF(0.0!, 503.0!, 286.0!, 80.0!), DevExpress.XtraPrinting.BorderSide.All)
 
         psys.End()
         psys.PreviewFormEx.Show()
