@@ -237,8 +237,8 @@ Partial Public Class FMain
 
         Dim xcoord As Double
         Dim ycoord As Double
-        Dim yy11 As Double
-        Dim xx22 As Double
+        Dim ycoord1 As Double
+        Dim xcoord1 As Double
         Dim indice As Integer
         Dim objeto As Integer
 
@@ -273,19 +273,19 @@ Partial Public Class FMain
                                 DibujarLinea = True
                                 ' IncYpantalla is a screen-only vertical shift, added so the
                                 ' preview lines up with what is drawn.
-                                yy11 = .Y1 + lY + .IncYpantalla
-                                xx22 = .X1 + lX
+                                ycoord1 = .Y1 + lY + .IncYpantalla
+                                xcoord1 = .X1 + lX
                                 xcoord = .X2 + lX
                                 ycoord = .Y2 + lY + .IncYpantalla
                             Case "X1"
-                                yy11 = .Y1 + lY + .IncYpantalla
-                                xx22 = .X1 + lX
+                                ycoord1 = .Y1 + lY + .IncYpantalla
+                                xcoord1 = .X1 + lX
                                 xcoord = .X2
                                 ycoord = .Y2 + .IncYpantalla
 
                             Case "X2"
-                                yy11 = .Y1 + .IncYpantalla
-                                xx22 = .X1
+                                ycoord1 = .Y1 + .IncYpantalla
+                                xcoord1 = .X1
                                 xcoord = .X2 + lX
                                 ycoord = .Y2 + lY + .IncYpantalla
                         End Select
@@ -295,8 +295,8 @@ Partial Public Class FMain
 
                         ' This is the inverse of the coordinate mapping (value * Coef + Ini), so
                         ' _ob holds the preview in the report's own units.
-                        _ob.X1 = xx22 * Infor.Coef_X + Infor.X_Ini
-                        _ob.Y1 = yy11 * Infor.Coef_Y + Infor.Y_Ini
+                        _ob.X1 = xcoord1 * Infor.Coef_X + Infor.X_Ini
+                        _ob.Y1 = ycoord1 * Infor.Coef_Y + Infor.Y_Ini
                         _ob.X2 = xcoord * Infor.Coef_X + Infor.X_Ini
                         _ob.Y2 = ycoord * Infor.Coef_Y + Infor.Y_Ini
 
