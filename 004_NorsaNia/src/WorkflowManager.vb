@@ -138,9 +138,9 @@ Public Class WorkflowManager
             menuWF.Manager.BeginUpdate()
             ' The submenus are cleared before the visibility check so items from the previously
             ' selected record never remain.
-            If DirectCast(menuWfIniciar, DevExpress.XtraBars.BarCustomContainerItem).ItemLinks.Count > 0 Then DirectCast(menuWfIniciar, DevExpress.XtraBars.BarCustomContainerItem).ItemLinks.Clear()
-            If DirectCast(menuWfEjecutarTarea, DevExpress.XtraBars.BarCustomContainerItem).ItemLinks.Count > 0 Then DirectCast(menuWfEjecutarTarea, DevExpress.XtraBars.BarCustomContainerItem).ItemLinks.Clear()
-            If DirectCast(menuWfFinalizados, DevExpress.XtraBars.BarCustomContainerItem).ItemLinks.Count > 0 Then DirectCast(menuWfFinalizados, DevExpress.XtraBars.BarCustomContainerItem).ItemLinks.Clear()
+            If menuWfIniciar.ItemLinks.Count > 0 Then menuWfIniciar.ItemLinks.Clear()
+            If menuWfEjecutarTarea.ItemLinks.Count > 0 Then menuWfEjecutarTarea.ItemLinks.Clear()
+            If menuWfFinalizados.ItemLinks.Count > 0 Then menuWfFinalizados.ItemLinks.Clear()
 
             If Not maestro.UsarWorkflows Then
                 menuWF.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
