@@ -253,7 +253,7 @@ Public Class XtraGridManager
             'Las columnas tienen desbloqueo de /solo lectura
             GridV.OptionsBehavior.ReadOnly = Not editando
             GridV.OptionsBehavior.Editable = editando
-            Dim nColumnas As Integer = DirectCast(GridV, GridView).Columns.Count
+            Dim nColumnas As Integer = GridV.Columns.Count
 
             'Bloquear todas las columnas
             For c = 0 To nColumnas - 1
@@ -537,10 +537,10 @@ Public Class XtraGridManager
             If AsignarFormatoNumericoPorDefecto Then
                 'Asigna formato por defecto
                 Dim nColumnas As Integer
-                nColumnas = DirectCast(GridV, GridView).Columns.Count
+                nColumnas = GridV.Columns.Count
                 Dim c As Integer
                 For c = 0 To nColumnas - 1
-                    Dim columna As GridColumn = DirectCast(GridV, GridView).Columns(c)
+                    Dim columna As GridColumn = GridV.Columns(c)
                     If columna.ColumnType Is GetType(Integer) Then
                         columna.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
                         columna.DisplayFormat.FormatString = FormatoDefectoEnteros
@@ -787,7 +787,7 @@ Public Class XtraGridManager
         Try
             Dim nColumnas As Integer
             Dim c As Integer
-            nColumnas = DirectCast(GridV, GridView).Columns.Count
+            nColumnas = GridV.Columns.Count
             For c = 0 To nColumnas - 1
                 Dim Columna As GridColumn
                 Columna = GridV.Columns(c)
@@ -826,7 +826,7 @@ Public Class XtraGridManager
 
     Private Sub gridView1_ValidatingEditor(sender As Object, e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs)
         Try
-            Dim view As GridView = DirectCast(GridV, GridView)
+            Dim view As GridView = GridV
             If __EsNumerico(view.FocusedColumn.ColumnType) Then
                 Dim S As String
                 S = StrExtensiones.SYS_SeparadorDecimal
@@ -845,7 +845,7 @@ Public Class XtraGridManager
     End Sub
     Private Sub GridView1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
         Try
-            Dim view As GridView = DirectCast(GridV, GridView)
+            Dim view As GridView = GridV
             Dim pt As GridHitInfo = view.CalcHitInfo(New Point(e.X, e.Y))
             ' The menu opens only on the column button in the top-left corner of the grid.
             If pt.HitTest = GridHitTest.ColumnButton Then
@@ -895,7 +895,7 @@ Public Class XtraGridManager
         End Try
     End Sub
     Public Function Copiar(Optional SoloSeleccion As Boolean = False, Optional OmitirEncabezamiento As Boolean = False) As Boolean
-        Dim view As GridView = DirectCast(GridV, GridView)
+        Dim view As GridView = GridV
         Dim MultiSeleccion As Boolean
         Try
             MultiSeleccion = GridV.OptionsSelection.MultiSelect
