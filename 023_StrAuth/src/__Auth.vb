@@ -533,7 +533,7 @@ Partial Public Class __Auth
             If Not _hi.ItemInfo.Element.Tag Is Nothing Then
                 ' A tree filter carries only IdArbol. A branch filter carries the branch's tree
                 ' plus the branch itself as IdRamaPadre.
-                idPadre = CType(_hi.ItemInfo.Element.Tag, Object).ToString.A_Integer
+                idPadre = _hi.ItemInfo.Element.Tag.ToString.A_Integer
                 If EsArbol(idPadre) Then
                     idPadre = DameIdArbol(idPadre)
                     Filtro &= "IdArbol = " & Me.DBS.SQL.A_Numero(idPadre)
@@ -559,7 +559,7 @@ Partial Public Class __Auth
 
     Private Sub BarButtonEditar_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
-            Dim id As Integer = CType(_hi.ItemInfo.Element.Tag, Object).ToString.A_Integer
+            Dim id As Integer = _hi.ItemInfo.Element.Tag.ToString.A_Integer
             ' A tree opens the tree editor with the decoded IdArbol. A branch opens with a filter
             ' on its current tree and parent.
             If EsArbol(id) Then
@@ -597,7 +597,7 @@ Partial Public Class __Auth
             If _hi.ItemInfo.Element.Tag Is Nothing Then
                 Return
             End If
-            Dim id As Integer = CType(_hi.ItemInfo.Element.Tag, Object).ToString.A_Integer
+            Dim id As Integer = _hi.ItemInfo.Element.Tag.ToString.A_Integer
 
             If EsArbol(id) Then
                 Dim where_ = "IdArbol = " & Me.DBS.SQL.A_Numero(DameIdArbol(id))
@@ -651,7 +651,7 @@ Partial Public Class __Auth
 
     Private Sub BarButtonAdminParams_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
-            Dim id As Integer = CType(_hi.ItemInfo.Element.Tag, Object).ToString.A_Integer
+            Dim id As Integer = _hi.ItemInfo.Element.Tag.ToString.A_Integer
             Dim filtro = "IdRama=" & id
             ' The clicked branch's parameters are edited with the accordion's form as owner.
             Ramas.TratamientoParametros(id, _strAccordionControl.FindForm())
@@ -663,7 +663,7 @@ Partial Public Class __Auth
 
     Private Sub BarButtonVerPermisosRama_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
-            Dim idRama = CType(_hi.ItemInfo.Element.Tag, Object).ToString.A_Integer
+            Dim idRama = _hi.ItemInfo.Element.Tag.ToString.A_Integer
 
             ' Lists every profile, user and role that reaches the branch through S_RamasRol,
             ' S_RolesPerfil and S_PerfilesUsuario, ordered by profile and user. The query runs on
@@ -703,7 +703,7 @@ Partial Public Class __Auth
 
     Private Sub BarButtonAuditoriaRama_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
-            Dim idRama = CType(_hi.ItemInfo.Element.Tag, Object).ToString.A_Integer
+            Dim idRama = _hi.ItemInfo.Element.Tag.ToString.A_Integer
             Dim Filtro As String = "IdRama=" & idRama
 
             ' Usage audit of the branch, newest first, from the system database.
@@ -732,7 +732,7 @@ Partial Public Class __Auth
 
     Private Sub BarButtonCortar_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
-            Dim id As Integer = CType(_hi.ItemInfo.Element.Tag, Object).ToString.A_Integer
+            Dim id As Integer = _hi.ItemInfo.Element.Tag.ToString.A_Integer
             ' Only branches can be moved; trees throw and leave any pending cut untouched.
             If EsArbol(id) Then
                 Throw New Exception("No se puede cortar un árbol")
@@ -753,7 +753,7 @@ Partial Public Class __Auth
 
     Private Sub BarButtonPegar_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
-            Dim id As Integer = CType(_hi.ItemInfo.Element.Tag, Object).ToString.A_Integer
+            Dim id As Integer = _hi.ItemInfo.Element.Tag.ToString.A_Integer
             Dim IdAPegar As Integer = 0
 
             ' Pasting needs a prior cut; pasting onto the cut branch itself is refused below.
@@ -830,8 +830,8 @@ Partial Public Class __Auth
             If Not element.Tag Is Nothing Then
                 ' Only positive tags that are not trees launch anything. Groups and trees only
                 ' expand.
-                If CType(element.Tag, Object).ToString.A_Integer > 0 Then
-                    Dim IdArbol As Integer = CType(element.Tag, Object).ToString.A_Integer
+                If element.Tag.ToString.A_Integer > 0 Then
+                    Dim IdArbol As Integer = element.Tag.ToString.A_Integer
                     If Not EsArbol(IdArbol) Then
                         LanzarFormulario(IdArbol)
                     End If
