@@ -19,7 +19,7 @@ Partial Public Class FMain
 
     Private WithEvents MySystemMenu As SW.Form.__CustomSystemMenu
 
-    Private Sub BEmail_Click(sender As Object, e As EventArgs) Handles BEmailAuto.Click
+    Private Sub BEmailAuto_Click(sender As Object, e As EventArgs) Handles BEmailAuto.Click
         Try
             Dim F = New FEmailFolder
             F.Show()
@@ -39,7 +39,7 @@ Partial Public Class FMain
 
     End Sub
 
-    Private Sub BEmail_Click_1(sender As Object, e As EventArgs) Handles BEmail.Click
+    Private Sub BEmail_Click(sender As Object, e As EventArgs) Handles BEmail.Click
         Try
             Using M = New SW.frmEmail("", "", "", "", "", "", Nothing, "")
                 M.ShowDialog()

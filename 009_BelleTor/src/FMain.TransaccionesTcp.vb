@@ -265,7 +265,7 @@ Partial Public Class FMain
 
     End Sub
 
-    Private Sub BClienteTcpEnviar_Click(sender As Object, e As EventArgs) Handles BClienteTcpAyuda.Click
+    Private Sub BClienteTcpAyuda_Click(sender As Object, e As EventArgs) Handles BClienteTcpAyuda.Click
         Try
             Dim c As New ClienteTcp()
             c.DarMensajeDeAyuda()
@@ -335,11 +335,11 @@ Partial Public Class FMain
     ''' Received data is appended exactly as it arrives, with no separator, so consecutive chunks
     ''' run together.
     ''' </summary>
-    Private Sub WinSockCliente_DatosRecibidos(datos As String) Handles _ClienteTcp.DatosRecibidos
+    Private Sub ClienteTcp_DatosRecibidos(datos As String) Handles _ClienteTcp.DatosRecibidos
         TConexionTcpContenido.Text &= datos
     End Sub
 
-    Private Sub WinSockCliente_ConexionTerminada() Handles _ClienteTcp.ConexionTerminada
+    Private Sub ClienteTcp_ConexionTerminada() Handles _ClienteTcp.ConexionTerminada
         Try
             LConexionTcpInfo.Text = "Conexión finalizada " & Format(Now, "dd/MM/yyyy HH:mm:ss")
             TConexionTcpIp.Enabled = True

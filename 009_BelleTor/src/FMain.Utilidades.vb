@@ -456,7 +456,7 @@ Partial Public Class FMain
 	''' This timer is started from BVentana_Click. Each tick shows the handle and text of the window
 	''' under the cursor.
 	''' </summary>
-	Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles TimerCapturarVentana.Tick
+	Private Sub TimerCapturarVentana_Tick(sender As Object, e As EventArgs) Handles TimerCapturarVentana.Tick
 		Try
 			Dim V As Integer
 
