@@ -6,7 +6,7 @@ Imports StrControles
 Partial Public Class FMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub SalirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalirMenuItem.Click
+    Private Sub SalirMenuItem_Click(sender As Object, e As EventArgs) Handles SalirMenuItem.Click
         Try
             ' Close raises FormClosing, which closes the connections and saves the window settings
             ' before End stops the process.

@@ -79,7 +79,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub TCif_EditValueChanged(sender As Object, e As EventArgs) Handles TGenericoCif.EditValueChanged
+    Private Sub TGenericoCif_EditValueChanged(sender As Object, e As EventArgs) Handles TGenericoCif.EditValueChanged
 
     End Sub
     Private Function TablaCab() As String
@@ -99,7 +99,7 @@ Partial Public Class FMain
         End If
     End Function
 
-    Private Sub TCif_Leave(sender As Object, e As EventArgs) Handles TGenericoCif.Leave
+    Private Sub TGenericoCif_Leave(sender As Object, e As EventArgs) Handles TGenericoCif.Leave
         Try
             ' This only fills the fields when the name is still empty, so a typed name is never
             ' overwritten. An empty tax ID does nothing.
@@ -393,7 +393,7 @@ Partial Public Class FMain
         End Try
     End Function
 
-    Private Sub DocToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StrTextMenuItem.Click
+    Private Sub StrTextMenuItem_Click(sender As Object, e As EventArgs) Handles StrTextMenuItem.Click
         Try
             Dim archivo As String = My.Application.Info.DirectoryPath & "\StrText.exe"
             Ejecutar(archivo)
