@@ -174,9 +174,8 @@ Partial Public Class FMain
     Private Function BorrarLog() As Boolean
         Try
             If LvLog.Items.Count > 0 Then
-                ' Style 4 is Yes/No. It returns True when the log was already empty or the user
-                ' confirmed.
-                If MsgBox("¿Desea borrar los registros del LOG?", 4) = vbYes Then
+                ' It returns True when the log was already empty or the user confirmed.
+                If MsgBox("¿Desea borrar los registros del LOG?", MsgBoxStyle.YesNo) = vbYes Then
                     Call LvLog.Items.Clear()
                     Return True
                 End If
