@@ -329,7 +329,7 @@ Partial Public Class FEstadoImpresion
         End Try
     End Function
 
-    Private Sub FEImpr_FormClosed(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FEstadoImpresion_FormClosing(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Answering No leaves EstoyImprimiendo and the current report untouched.
             If EstoyImprimiendo And _Configuracion.MostrarEstado Then

@@ -354,7 +354,7 @@ Partial Public Class FMain
 		End Try
 	End Sub
 
-	Private Sub BExcel_Click(sender As Object, e As EventArgs) Handles BInformeExcel.Click
+	Private Sub BInformeExcel_Click(sender As Object, e As EventArgs) Handles BInformeExcel.Click
 		Try
 			ImprimirInforme(True, True, "", False)
 		Catch ex As Exception

@@ -119,7 +119,7 @@ Partial Public Class FMain
     End Sub
 
 
-    Private Sub ChVerFormatos_CheckedChanged(sender As Object, e As EventArgs) Handles ChVerOrden.CheckedChanged
+    Private Sub ChVerOrden_CheckedChanged(sender As Object, e As EventArgs) Handles ChVerOrden.CheckedChanged
         DibujarInforme(TSeccion.Text.A_Integer, DibujarTodo, True)
     End Sub
 
@@ -347,7 +347,7 @@ Partial Public Class FMain
     Private Sub PP1_Disposed(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub LColor_BackColorChanged(sender As Object, e As EventArgs) Handles LColor_0.BackColorChanged
+    Private Sub LColor_0_BackColorChanged(sender As Object, e As EventArgs) Handles LColor_0.BackColorChanged
         Try
             LColor.ForeColor = Color.Violet
             BPropiedadesGuardar.Visible = True
