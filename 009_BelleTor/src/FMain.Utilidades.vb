@@ -93,7 +93,7 @@ Partial Public Class FMain
 		MySystemMenu = New Form.__CustomSystemMenu(Me.Handle.ToInt32, "Acerca de STR", 1000, Form.__CustomSystemMenu.acciones.ninguna, True)
 	End Sub
 
-	Private Sub MySystemMenu_ShowMsgBx() Handles MySystemMenu.Click
+	Private Sub MySystemMenu_Click() Handles MySystemMenu.Click
 		MsgBox("Hola!!!!!!!!!!!!!!!")
 	End Sub
 
