@@ -589,7 +589,7 @@ Public Class XF_Vinculo
         End Try
     End Sub
 
-    Private Sub LabelControl3_Click(sender As Object, e As EventArgs) Handles LAnulacion.Click
+    Private Sub LAnulacion_Click(sender As Object, e As EventArgs) Handles LAnulacion.Click
 
     End Sub
 
