@@ -37,7 +37,7 @@ Public Class XF_Dashboard
         _soloImpresion = soloImpresion_
     End Sub
 
-    Private Sub BarButtonItem1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_Layout.ItemClick
+    Private Sub BBI_Layout_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_Layout.ItemClick
         Try
         Catch ex As Exception
             'No hacer nada
