@@ -11,7 +11,7 @@ Public Class FBuzonFraImportar
         Me.Close()
     End Sub
 
-    Private Sub TSB_Importar_Click(sender As Object, e As EventArgs) Handles TSB_ImportarFraV.Click
+    Private Sub TSB_ImportarFraV_Click(sender As Object, e As EventArgs) Handles TSB_ImportarFraV.Click
         Try
             ' If the customer import throws, the Catch skips the invoice import as well.
             If ChImportarClientes.Checked Then
