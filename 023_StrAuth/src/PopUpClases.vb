@@ -68,7 +68,7 @@ Public Class PopUpClases
         Me.Close()
     End Sub
 
-    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles BT_Cancelar.Click
+    Private Sub BT_Cancelar_Click(sender As Object, e As EventArgs) Handles BT_Cancelar.Click
         Me.Close()
     End Sub
 End Class
