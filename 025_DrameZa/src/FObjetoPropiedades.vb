@@ -184,7 +184,7 @@ Public Class FObjetoPropiedades
   Private Sub BCancelar_Click(sender As Object, e As EventArgs) Handles BCancelar.Click
     Me.DialogResult = DialogResult.Cancel
   End Sub
-  Private Sub BEstilos_Click(sender As Object, e As EventArgs) Handles BEstilo.Click
+  Private Sub BEstilo_Click(sender As Object, e As EventArgs) Handles BEstilo.Click
     Try
       Dim R As String
 
