@@ -251,8 +251,7 @@ Partial Public Class ClXtraEditors
         Public Shared Function ValorSeleccionado(ByVal SearchLookup As DevExpress.XtraEditors.SearchLookUpEdit) As String
             ' No selection is returned as "".
             If SearchLookup.EditValue Is Nothing Then Return ""
-            Dim Valor = SearchLookup.EditValue.ToString
-            Return Valor
+            Return SearchLookup.EditValue.ToString
         End Function
 
         Public Shared Function FilaSeleccionada(ByVal SearchLookup As DevExpress.XtraEditors.SearchLookUpEdit) As DataRowView
