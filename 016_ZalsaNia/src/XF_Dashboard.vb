@@ -47,13 +47,13 @@ Public Class XF_Dashboard
         Try
             ' Temporary file that carries the on-screen arrangement across a reload. It is deleted
             ' before saving so an old copy can never be read back.
-            Dim a As String = CarpetaLayout() & "\" & "DashB_Temp_" & _codigoDashboard & ".xml"
+            Dim archivo As String = CarpetaLayout() & "\" & "DashB_Temp_" & _codigoDashboard & ".xml"
             If borrarSiExiste Then
-                If IO.File.Exists(a) Then
-                    IO.File.Delete(a)
+                If IO.File.Exists(archivo) Then
+                    IO.File.Delete(archivo)
                 End If
             End If
-            Return a
+            Return archivo
         Catch ex As Exception
             ' An empty name makes the later save or read fail, and that error is shown there.
             Return ""
@@ -65,8 +65,7 @@ Public Class XF_Dashboard
             If _codigoDashboard = "" Then
                 Return ""
             End If
-            Dim a As String = CarpetaLayout() & "\" & "DashB_" & _codigoDashboard & ".xml"
-            Return a
+            Return CarpetaLayout() & "\" & "DashB_" & _codigoDashboard & ".xml"
         Catch ex As Exception
             Return ""
         End Try
