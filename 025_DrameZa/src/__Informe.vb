@@ -294,7 +294,7 @@ Public Class __Informe
         If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return True
 
         For Each dr As DataRow In dt.Rows
-            Dim k As String = CStr(dr(0).ToString)
+            Dim k As String = dr(0).ToString
             ColTablas.Add(k, (dr(1).ToString), (dr(2).ToString), k)
         Next
         Return True
