@@ -1,5 +1,5 @@
 ''' <summary>
-''' What a list screen derived from FMaestro keeps of itself (added for 024 ValroLio, whose screens
+''' What a list screen derived from FMaestro keeps of itself (024 ValroLio's screens
 ''' call it): the filter it was opened with, and chosen properties of its own controls, written
 ''' with the window's place when it closes and read back when it loads.
 ''' </summary>

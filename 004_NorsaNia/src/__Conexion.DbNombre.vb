@@ -1,6 +1,6 @@
 ''' <summary>
-''' A database of the connection by its name, the NombreConexion of the settings (added for 024
-''' ValroLio, whose main window shows the server and database of the one it names).
+''' A database of the connection by its name, the NombreConexion of the settings (024
+''' ValroLio's main window shows the server and database of the one it names).
 ''' </summary>
 Partial Public Class __Conexion
 

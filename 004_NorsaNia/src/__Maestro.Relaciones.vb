@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The relations of a master's table with other tables, from the foreign keys of its database
-''' (added for 024 ValroLio, whose list screens generate their relation menus with it).
+''' (024 ValroLio's list screens generate their relation menus with it).
 ''' </summary>
 Partial Public Class __Maestro
 

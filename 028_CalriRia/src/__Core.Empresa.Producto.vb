@@ -21,7 +21,7 @@ Partial Public Class __Core
                     CR
                     PT
                     ER
-                    ' Kinds 027 uses that the list above lacks.
+                    ' Kinds 027 uses.
                     UnidadesPallet = 9
                     Camiones = 10
                     SemiRemolque = 11
@@ -80,7 +80,7 @@ Partial Public Class __Core
                 PesajePiezas = 3
                 PesajeProducto = 4
                 ExpedicionLector = 5
-                ' Processes 027 uses that the list above lacks.
+                ' Processes 027 uses.
                 RecepcionDespiece = 6
                 Pesaje = 7
                 EscaneoEntrada = 8

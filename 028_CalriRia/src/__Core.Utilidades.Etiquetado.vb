@@ -121,7 +121,7 @@ Partial Public Class __Core
                 Variables = 16
                 Recolocada = 17
                 InternaCaja = 18
-                ' Labels 027 uses that the list above lacks.
+                ' Labels 027 uses.
                 Albaranes_Compra_Salida = 19
                 Ubicacion = 20
                 Primera = 21
