@@ -17,76 +17,76 @@ Partial Friend Class FAlbCEditar
     ''' </summary>
     Private Function ComprobarColumnas(LeerLayout As Boolean) As Boolean
         Try
-            If CType(StrGrLineas.StrGr, DataGridView).Columns.Count > 0 Then
+            If StrGrLineas.StrGr.Columns.Count > 0 Then
                 ' The visibility of the order-code column is what marks the grid as already
                 ' formatted. Anything that makes that column visible again will make the next call
                 ' reformat every column.
-                If CType(StrGrLineas.StrGr, DataGridView).Columns(_ColCodPedido).Visible Then
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColCodPedido).Visible = False
+                If StrGrLineas.StrGr.Columns(_ColCodPedido).Visible Then
+                    StrGrLineas.StrGr.Columns(_ColCodPedido).Visible = False
                     StrGrLineas.StrGr.PermitirMostrarColumna(_ColCodPedido) = False
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColLinea).DefaultCellStyle.BackColor = Color.Yellow
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColLinea).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColLinea).Width = My.Settings.AlbC_AnchoColLinea
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUdPedido).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUdPedido).Width = My.Settings.AlbC_AnchoColUdPedido
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColKgPedido).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColKgPedido).Width = My.Settings.AlbC_AnchoColKgPedido
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColCodArticulo).Width = My.Settings.AlbC_AnchoColCodArticulo
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColConcepto).Width = My.Settings.AlbC_AnchoColConcepto
+                    StrGrLineas.StrGr.Columns(_ColLinea).DefaultCellStyle.BackColor = Color.Yellow
+                    StrGrLineas.StrGr.Columns(_ColLinea).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColLinea).Width = My.Settings.AlbC_AnchoColLinea
+                    StrGrLineas.StrGr.Columns(_ColUdPedido).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColUdPedido).Width = My.Settings.AlbC_AnchoColUdPedido
+                    StrGrLineas.StrGr.Columns(_ColKgPedido).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColKgPedido).Width = My.Settings.AlbC_AnchoColKgPedido
+                    StrGrLineas.StrGr.Columns(_ColCodArticulo).Width = My.Settings.AlbC_AnchoColCodArticulo
+                    StrGrLineas.StrGr.Columns(_ColConcepto).Width = My.Settings.AlbC_AnchoColConcepto
                     ' This read-only rule must match DataGrLineas_CellEnter, which moves past the
                     ' concept column whenever this menu item is unchecked.
                     If PermitirCambiarConceptoMenuItem.Checked Then
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColConcepto).DefaultCellStyle.BackColor = Color.White
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColConcepto).ReadOnly = False
+                        StrGrLineas.StrGr.Columns(_ColConcepto).DefaultCellStyle.BackColor = Color.White
+                        StrGrLineas.StrGr.Columns(_ColConcepto).ReadOnly = False
                     Else
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColConcepto).DefaultCellStyle.BackColor = Color.Yellow
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColConcepto).ReadOnly = True
+                        StrGrLineas.StrGr.Columns(_ColConcepto).DefaultCellStyle.BackColor = Color.Yellow
+                        StrGrLineas.StrGr.Columns(_ColConcepto).ReadOnly = True
                     End If
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColDescripcion).Width = My.Settings.AlbC_AnchoColDescripcion
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColEnvase).Width = My.Settings.AlbC_AnchoColEnvase
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColCentroCoste).Width = My.Settings.AlbC_AnchoColCentroCoste
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColCentroCoste).Visible = VerCentroCostePorLinea.Checked
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColPrecio).Width = My.Settings.AlbC_AnchoColPrecio
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColPrecio).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUd).Width = 35
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUd).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUd).DefaultCellStyle.BackColor = Color.Yellow
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUd).ReadOnly = True
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUdAlbaran).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUdAlbaran).Width = My.Settings.AlbC_AnchoColUdAlbaran
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColKgAlbaran).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColKgAlbaran).Width = My.Settings.AlbC_AnchoColKgAlbaran
+                    StrGrLineas.StrGr.Columns(_ColDescripcion).Width = My.Settings.AlbC_AnchoColDescripcion
+                    StrGrLineas.StrGr.Columns(_ColEnvase).Width = My.Settings.AlbC_AnchoColEnvase
+                    StrGrLineas.StrGr.Columns(_ColCentroCoste).Width = My.Settings.AlbC_AnchoColCentroCoste
+                    StrGrLineas.StrGr.Columns(_ColCentroCoste).Visible = VerCentroCostePorLinea.Checked
+                    StrGrLineas.StrGr.Columns(_ColPrecio).Width = My.Settings.AlbC_AnchoColPrecio
+                    StrGrLineas.StrGr.Columns(_ColPrecio).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColUd).Width = 35
+                    StrGrLineas.StrGr.Columns(_ColUd).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+                    StrGrLineas.StrGr.Columns(_ColUd).DefaultCellStyle.BackColor = Color.Yellow
+                    StrGrLineas.StrGr.Columns(_ColUd).ReadOnly = True
+                    StrGrLineas.StrGr.Columns(_ColUdAlbaran).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColUdAlbaran).Width = My.Settings.AlbC_AnchoColUdAlbaran
+                    StrGrLineas.StrGr.Columns(_ColKgAlbaran).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColKgAlbaran).Width = My.Settings.AlbC_AnchoColKgAlbaran
                     ' On an order that is not being prepared, the delivered units and kg are
                     ' display-only. DataGrLineas_CellEnter presses Enter to leave them, so both
                     ' places must use the same condition.
                     If _EsPedido And Not _PrepararPedido Then
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUdAlbaran).DefaultCellStyle.BackColor = Color.Yellow
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColKgAlbaran).DefaultCellStyle.BackColor = Color.Yellow
+                        StrGrLineas.StrGr.Columns(_ColUdAlbaran).DefaultCellStyle.BackColor = Color.Yellow
+                        StrGrLineas.StrGr.Columns(_ColKgAlbaran).DefaultCellStyle.BackColor = Color.Yellow
                     End If
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColImporteBruto).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColImporteBruto).DefaultCellStyle.BackColor = Color.Yellow
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColImporteBruto).Width = My.Settings.AlbC_AnchoColImporteBruto
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColTipoPrecio).DefaultCellStyle.BackColor = Color.Yellow
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColTipoPrecio).Width = 50
+                    StrGrLineas.StrGr.Columns(_ColImporteBruto).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColImporteBruto).DefaultCellStyle.BackColor = Color.Yellow
+                    StrGrLineas.StrGr.Columns(_ColImporteBruto).Width = My.Settings.AlbC_AnchoColImporteBruto
+                    StrGrLineas.StrGr.Columns(_ColTipoPrecio).DefaultCellStyle.BackColor = Color.Yellow
+                    StrGrLineas.StrGr.Columns(_ColTipoPrecio).Width = 50
                     If PermitirCambiarTipoDeIvaMenuItem.Checked Then
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColTipIva).DefaultCellStyle.BackColor = Color.White
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColTipIva).ReadOnly = False
+                        StrGrLineas.StrGr.Columns(_ColTipIva).DefaultCellStyle.BackColor = Color.White
+                        StrGrLineas.StrGr.Columns(_ColTipIva).ReadOnly = False
                     Else
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColTipIva).DefaultCellStyle.BackColor = Color.Yellow
-                        CType(StrGrLineas.StrGr, DataGridView).Columns(_ColTipIva).ReadOnly = True
+                        StrGrLineas.StrGr.Columns(_ColTipIva).DefaultCellStyle.BackColor = Color.Yellow
+                        StrGrLineas.StrGr.Columns(_ColTipIva).ReadOnly = True
                     End If
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColTipIva).Width = 50
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColPorcIva).DefaultCellStyle.BackColor = Color.Yellow
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColPorcIva).Width = 50
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColPorcIva).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUdIni).DefaultCellStyle.BackColor = Color.Yellow
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUdIni).Width = 50
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUdIni).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColUdIni).ReadOnly = True
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColkgIni).DefaultCellStyle.BackColor = Color.Yellow
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColkgIni).Width = 50
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColkgIni).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    CType(StrGrLineas.StrGr, DataGridView).Columns(_ColkgIni).ReadOnly = True
+                    StrGrLineas.StrGr.Columns(_ColTipIva).Width = 50
+                    StrGrLineas.StrGr.Columns(_ColPorcIva).DefaultCellStyle.BackColor = Color.Yellow
+                    StrGrLineas.StrGr.Columns(_ColPorcIva).Width = 50
+                    StrGrLineas.StrGr.Columns(_ColPorcIva).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColUdIni).DefaultCellStyle.BackColor = Color.Yellow
+                    StrGrLineas.StrGr.Columns(_ColUdIni).Width = 50
+                    StrGrLineas.StrGr.Columns(_ColUdIni).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColUdIni).ReadOnly = True
+                    StrGrLineas.StrGr.Columns(_ColkgIni).DefaultCellStyle.BackColor = Color.Yellow
+                    StrGrLineas.StrGr.Columns(_ColkgIni).Width = 50
+                    StrGrLineas.StrGr.Columns(_ColkgIni).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    StrGrLineas.StrGr.Columns(_ColkgIni).ReadOnly = True
                 End If
                 ' These steps run on every call, unlike the formatting block above.
                 PermitirColumnasPreparar()
@@ -122,7 +122,7 @@ Partial Friend Class FAlbCEditar
                 Permitir = False
             End If
             If Not Permitir Then
-                CType(StrGrLineas.StrGr, DataGridView).ReadOnly = Not Permitir
+                StrGrLineas.StrGr.ReadOnly = Not Permitir
                 TDe.Enabled = Permitir
                 GrDocumento.Enabled = Permitir
                 GrFechas.Enabled = Permitir
@@ -185,8 +185,8 @@ Partial Friend Class FAlbCEditar
             Dim ColumnIndex As Integer = e.ColumnIndex
             If ColumnIndex = _ColCodArticulo Then
                 If _CodigoPedido = "" Then
-                    CType(StrGrLineas.StrGr, DataGridView)(_ColConcepto, e.RowIndex).Value = ""
-                    CType(StrGrLineas.StrGr, DataGridView)(_ColPrecio, e.RowIndex).Value = ""
+                    StrGrLineas.StrGr(_ColConcepto, e.RowIndex).Value = ""
+                    StrGrLineas.StrGr(_ColPrecio, e.RowIndex).Value = ""
                 End If
             End If
             TSL_Info.Text = ""
@@ -209,8 +209,8 @@ Partial Friend Class FAlbCEditar
             End If
             Dim CodigoArticulo As String = StrGrLineas.Texto(_ColCodArticulo, FilA)
             If CodigoArticulo = "" Then
-                CType(StrGrLineas.StrGr, DataGridView)(_ColTipIva, FilA).Value = ""
-                CType(StrGrLineas.StrGr, DataGridView)(_ColPorcIva, FilA).Value = Nothing
+                StrGrLineas.StrGr(_ColTipIva, FilA).Value = ""
+                StrGrLineas.StrGr(_ColPorcIva, FilA).Value = Nothing
                 Return False
             End If
             Dim TipoIva As String = ModGlobal._ST.Core.Empresa.Articulos.DimeTipoIva(True, CodigoArticulo)
@@ -218,8 +218,8 @@ Partial Friend Class FAlbCEditar
             Dim PorIva As Double = 0
             Dim PorRec As Double = 0
             ModGlobal._ST.Core.Sistema.TiposOperacion.DimeTipos(Fecha, Tofe, TipoIva, PorIva, PorRec)
-            CType(StrGrLineas.StrGr, DataGridView)(_ColTipIva, FilA).Value = TipoIva
-            CType(StrGrLineas.StrGr, DataGridView)(_ColPorcIva, FilA).Value = PorIva
+            StrGrLineas.StrGr(_ColTipIva, FilA).Value = TipoIva
+            StrGrLineas.StrGr(_ColPorcIva, FilA).Value = PorIva
             Return True
         Catch ex As Exception
             SW.Util.MostrarError(ex)
@@ -233,7 +233,7 @@ Partial Friend Class FAlbCEditar
     ''' </summary>
     Private Function ColocaArticulo(Fila As Integer) As Boolean
         Try
-            Dim Articulo As String = CType(StrGrLineas.StrGr, DataGridView)(_ColCodArticulo, Fila).Value.ToString
+            Dim Articulo As String = StrGrLineas.StrGr(_ColCodArticulo, Fila).Value.ToString
             Dim Formato As String = ""
             Dim TipoPrecio As Integer
             Dim FBloq As DateTime
@@ -247,35 +247,35 @@ Partial Friend Class FAlbCEditar
             Else
                 CentroCoste = ""
             End If
-            CType(StrGrLineas.StrGr, DataGridView)(_ColCentroCoste, Fila).Value = CentroCoste
-            CType(StrGrLineas.StrGr, DataGridView)(_ColConcepto, Fila).Value = Concepto
+            StrGrLineas.StrGr(_ColCentroCoste, Fila).Value = CentroCoste
+            StrGrLineas.StrGr(_ColConcepto, Fila).Value = Concepto
             ' A negative price type is handled like its positive value. Type 1 prices by unit and
             ' shows "/" plus the format. Any other type prices by kg.
             TipoPrecio = Math.Abs(TipoPrecio)
-            CType(StrGrLineas.StrGr, DataGridView)(_ColTipoPrecio, Fila).Value = TipoPrecio
-            CType(StrGrLineas.StrGr, DataGridView)(_ColPrecio, Fila).Value = 0
+            StrGrLineas.StrGr(_ColTipoPrecio, Fila).Value = TipoPrecio
+            StrGrLineas.StrGr(_ColPrecio, Fila).Value = 0
             If TipoPrecio = 1 Then
-                CType(StrGrLineas.StrGr, DataGridView)(_ColUdAlbaran, Fila).Style.Font = TTercero.Font
-                CType(StrGrLineas.StrGr, DataGridView)(_ColKgAlbaran, Fila).Style.Font = TCentro.Font
-                CType(StrGrLineas.StrGr, DataGridView)(_ColUd, Fila).Value = "/" & Formato
+                StrGrLineas.StrGr(_ColUdAlbaran, Fila).Style.Font = TTercero.Font
+                StrGrLineas.StrGr(_ColKgAlbaran, Fila).Style.Font = TCentro.Font
+                StrGrLineas.StrGr(_ColUd, Fila).Value = "/" & Formato
             Else
-                CType(StrGrLineas.StrGr, DataGridView)(_ColUdAlbaran, Fila).Style.Font = TCentro.Font
-                CType(StrGrLineas.StrGr, DataGridView)(_ColKgAlbaran, Fila).Style.Font = TTercero.Font
-                CType(StrGrLineas.StrGr, DataGridView)(_ColUd, Fila).Value = "/kg"
+                StrGrLineas.StrGr(_ColUdAlbaran, Fila).Style.Font = TCentro.Font
+                StrGrLineas.StrGr(_ColKgAlbaran, Fila).Style.Font = TTercero.Font
+                StrGrLineas.StrGr(_ColUd, Fila).Value = "/kg"
             End If
             ColocaIva(Fila)
             ' A block date only counts when it is later than OLE date 0. An unset DateTime (year
             ' 1) is earlier than that, so an article with no block date passes.
             If FBloq > Date.FromOADate(0) Then
                 MsgBox("El artículo " & Articulo & "-" & Concepto & "  esta bloqueado: " & Format(FBloq, "d"))
-                CType(StrGrLineas.StrGr, DataGridView)(_ColCodArticulo, Fila).Value = ""
+                StrGrLineas.StrGr(_ColCodArticulo, Fila).Value = ""
                 Return False
             End If
             ' The tariff price uses the quantities as they stand here, before the minimum-quantity
             ' adjustment below.
             If TTarifa.Text <> "" Then
                 Dim Precio As Double = DimePrecioTarifa(Fila)
-                If Precio <> 0 Then CType(StrGrLineas.StrGr, DataGridView)(_ColPrecio, Fila).Value = Precio
+                If Precio <> 0 Then StrGrLineas.StrGr(_ColPrecio, Fila).Value = Precio
             End If
             Dim Rs As Object() = StrT.Datos.Articulos.DimeValorCampos(Articulo, "C_CANTIDAD_PEDIDO_MIN")
             If Rs IsNot Nothing Then
@@ -284,26 +284,26 @@ Partial Friend Class FAlbCEditar
                 ' otherwise. A line below the minimum asks first. For example, with a minimum of
                 ' 10 and a line at 4 kg, answering Yes sets the line to 10 kg.
                 If CantidadMinimaPedido > 0 Then
-                    Dim kgs As Double = CType(StrGrLineas.StrGr, DataGridView)(_ColKgPedido, Fila).Value.ToString.A_Double
-                    Dim Uds As Double = CType(StrGrLineas.StrGr, DataGridView)(_ColUdPedido, Fila).Value.ToString.A_Double
+                    Dim kgs As Double = StrGrLineas.StrGr(_ColKgPedido, Fila).Value.ToString.A_Double
+                    Dim Uds As Double = StrGrLineas.StrGr(_ColUdPedido, Fila).Value.ToString.A_Double
                     If kgs = 0 And Uds = 0 Then
                         If TipoPrecio = 1 Then
-                            CType(StrGrLineas.StrGr, DataGridView)(_ColUdPedido, Fila).Value = CantidadMinimaPedido
+                            StrGrLineas.StrGr(_ColUdPedido, Fila).Value = CantidadMinimaPedido
                         Else
-                            CType(StrGrLineas.StrGr, DataGridView)(_ColKgPedido, Fila).Value = CantidadMinimaPedido
+                            StrGrLineas.StrGr(_ColKgPedido, Fila).Value = CantidadMinimaPedido
                         End If
                         SW.Util.DarMensaje("Cantidad mínima " & CantidadMinimaPedido)
                     Else
                         If TipoPrecio = 1 Then
                             If Uds < CantidadMinimaPedido Then
                                 If MsgBox("Cantidad mínima:" & CantidadMinimaPedido.ToString & " ud", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                    CType(StrGrLineas.StrGr, DataGridView)(_ColUdPedido, Fila).Value = CantidadMinimaPedido
+                                    StrGrLineas.StrGr(_ColUdPedido, Fila).Value = CantidadMinimaPedido
                                 End If
                             End If
                         Else
                             If kgs < CantidadMinimaPedido Then
                                 If MsgBox("Cantidad mínima:" & CantidadMinimaPedido.ToString & " kg", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                    CType(StrGrLineas.StrGr, DataGridView)(_ColKgPedido, Fila).Value = CantidadMinimaPedido
+                                    StrGrLineas.StrGr(_ColKgPedido, Fila).Value = CantidadMinimaPedido
                                 End If
                             End If
                         End If
@@ -312,7 +312,7 @@ Partial Friend Class FAlbCEditar
             End If
             ' PVP is only a fallback for a line that is still at price 0 after the tariff lookup.
             If PVP <> 0 And StrGrLineas.ValorD(_ColPrecio, Fila) = 0 Then
-                CType(StrGrLineas.StrGr, DataGridView)(_ColPrecio, Fila).Value = Format(PVP, "")
+                StrGrLineas.StrGr(_ColPrecio, Fila).Value = Format(PVP, "")
             End If
             ColocaImporteLinea(Fila)
             Return True
@@ -328,8 +328,8 @@ Partial Friend Class FAlbCEditar
     ''' </summary>
     Private Function DimePrecioTarifa(fila As Integer) As Double
         If TTarifa.Text <> "" Then
-            Dim Kgs As Double = CType(StrGrLineas.StrGr, DataGridView)(_ColKgPedido, fila).Value.ToString.A_Double
-            Dim Uds As Double = CType(StrGrLineas.StrGr, DataGridView)(_ColUdPedido, fila).Value.ToString.A_Double
+            Dim Kgs As Double = StrGrLineas.StrGr(_ColKgPedido, fila).Value.ToString.A_Double
+            Dim Uds As Double = StrGrLineas.StrGr(_ColUdPedido, fila).Value.ToString.A_Double
             Dim Articulo As String = StrGrLineas.StrGr.Texto(_ColCodArticulo, fila)
             Dim Fecha As Date
             If ModGlobal._ST.Core.ParametroConfiguracion("TarifaCFechaEntrega").A_Boolean And IsDate(TFechaEntrega.Text) Then
@@ -355,7 +355,7 @@ Partial Friend Class FAlbCEditar
         Try
             If Not ClarctCreado Then
                 ClarctCreado = True
-                CType(StrGrLineas.StrGr, Control).Controls.Add(BFiltrar)
+                StrGrLineas.StrGr.Controls.Add(BFiltrar)
             End If
             BFiltrar.Visible = False
             Dim ColumnIndex As Integer = e.ColumnIndex
@@ -363,7 +363,7 @@ Partial Friend Class FAlbCEditar
                 SendKeys.Send("{RIGHT}")
             ElseIf ColumnIndex = _ColCodArticulo Then
                 Dim P As Point = StrGrLineas.StrGr.CoordenadasFinalCeldaActiva(BFiltrar, True, "")
-                BFiltrar.Left -= CType(StrGrLineas.StrGr, Control).Left + 8
+                BFiltrar.Left -= StrGrLineas.StrGr.Left + 8
             ElseIf ColumnIndex = _ColConcepto Then
                 If PermitirCambiarConceptoMenuItem.Checked Then
                 Else
@@ -398,8 +398,8 @@ Partial Friend Class FAlbCEditar
                     Dim x As Integer = 0
                     Dim n As Integer = e.ColumnIndex - 1
                     For i As Integer = 0 To n
-                        If CType(StrGrLineas.StrGr, DataGridView).Columns(i).Displayed Then
-                            x += CType(StrGrLineas.StrGr, DataGridView).Columns(i).Width
+                        If StrGrLineas.StrGr.Columns(i).Displayed Then
+                            x += StrGrLineas.StrGr.Columns(i).Width
                         End If
                     Next
                     SW.Form.Control.__Menu.__PopUp(StrGrLineas, MePrecios, e.X + x, e.Y)
@@ -417,10 +417,10 @@ Partial Friend Class FAlbCEditar
     Private Function ColocarValoresDefecto() As Boolean
         Try
             If _CodigoPedido = "" Then Return True
-            Dim RowCount As Integer = CType(StrGrLineas.StrGr, DataGridView).RowCount
+            Dim RowCount As Integer = StrGrLineas.StrGr.RowCount
             ' Stops at RowCount - 2 so the grid's empty new-entry row is not checked.
             For i As Integer = 0 To RowCount - 2
-                Dim Fila As DataGridViewRow = CType(StrGrLineas.StrGr, DataGridView).Rows(i)
+                Dim Fila As DataGridViewRow = StrGrLineas.StrGr.Rows(i)
                 If Fila.Cells(0).Value.ToString = "" Then Fila.Cells(0).Value = _CodigoPedido
                 ' Line numbers are rewritten as 1 to n in row order, so a gap or a moved row is
                 ' renumbered.
