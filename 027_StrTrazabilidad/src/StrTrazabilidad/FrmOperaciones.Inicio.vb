@@ -275,8 +275,7 @@ Partial Public Class FrmOperaciones
                         BDespiecePZ.Visible = False
                         BDespiecePT.Enabled = False
                     Else
-                        Dim TipoTr As String = drProducto("TipoTr").ToString
-                        LTipoTr.Text = TipoTr
+                        LTipoTr.Text = drProducto("TipoTr").ToString
                         Dim NombreProceso As String = drProducto("Nombre").ToString
                         LProceso.Text = _core.Proceso
                         LNombreProceso.Text = NombreProceso
@@ -330,8 +329,7 @@ Partial Public Class FrmOperaciones
                         End Select
 
                         'Salida PT
-                        Dim TipoSalida As String = drProducto("TipoSalida").ToString
-                        LTipoPT.Text = TipoSalida
+                        LTipoPT.Text = drProducto("TipoSalida").ToString
 
                     End If
             End Select
@@ -351,8 +349,7 @@ Partial Public Class FrmOperaciones
                 PanelPlanificacionCompras.Enabled = _core.dbComunes.A_Boolean(drPerfil("ACCESO_COMPRAS"))
 
                 BAlbCLista.Enabled = _core.dbComunes.A_Boolean(drPerfil("ALBC_LISTA"))
-                Dim ActivarRecepcion As Boolean = _core.dbComunes.A_Boolean(drPerfil("ACCESO_RECEPCION"))
-                PanelRecepcion.Enabled = ActivarRecepcion
+                PanelRecepcion.Enabled = _core.dbComunes.A_Boolean(drPerfil("ACCESO_RECEPCION"))
 
                 BAlmacenMov.Enabled = _core.dbComunes.A_Boolean(drPerfil("ALM_UBICACION"))
                 BAlmacenAgruparCajas.Enabled = _core.dbComunes.A_Boolean(drPerfil("ALM_UBICACION"))
