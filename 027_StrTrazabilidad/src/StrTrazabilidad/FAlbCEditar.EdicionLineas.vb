@@ -182,8 +182,7 @@ Partial Friend Class FAlbCEditar
     Private Sub DataGrLineas_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
         Try
 
-            Dim ColumnIndex As Integer = e.ColumnIndex
-            If ColumnIndex = _ColCodArticulo Then
+            If e.ColumnIndex = _ColCodArticulo Then
                 If _CodigoPedido = "" Then
                     StrGrLineas.StrGr(_ColConcepto, e.RowIndex).Value = ""
                     StrGrLineas.StrGr(_ColPrecio, e.RowIndex).Value = ""
