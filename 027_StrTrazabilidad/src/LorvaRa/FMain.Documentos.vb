@@ -84,8 +84,7 @@ Partial Public Class FMain
         Try
             For Each ctrlMdi As Control In PanelMdi.Controls.Cast(Of Control)().ToArray()
                 If TypeOf ctrlMdi Is RadioButton Then
-                    Dim Rad As RadioButton = DirectCast(ctrlMdi, RadioButton)
-                    If Rad.Tag Is Nothing Then
+                    If ctrlMdi.Tag Is Nothing Then
                         Continue For
                     End If
                     Dim exis As Boolean = False
