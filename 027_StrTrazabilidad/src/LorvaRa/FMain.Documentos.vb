@@ -238,7 +238,7 @@ Partial Public Class FMain
         _ST.Core.Empresa.Docs.AlbV.WinPantallaExpedicionCanales("")
     End Sub
 
-    Private Sub ExpeidicionDirectaMenuItem_Click(sender As Object, e As EventArgs) Handles ExpedicionDirectaMenuItem.Click
+    Private Sub ExpedicionDirectaMenuItem_Click(sender As Object, e As EventArgs) Handles ExpedicionDirectaMenuItem.Click
         Try
             _ST.Core.Empresa.Docs.AlbV.WinPantallaEditarPedido("", "", True)
         Catch ex As Exception
