@@ -17,13 +17,13 @@ Partial Class FAlbCEditar
                 ' line can be reselected afterwards.
                 Dim fila As Integer = StrGrLineas.StrGr.CurrentCell.RowIndex
 
-                Dim r3 As String = ""
-                If StrInputBox("¿Nº de línea destino?", r3, True, False, "", False, False, True, False) Then
+                Dim respuesta As String = ""
+                If StrInputBox("¿Nº de línea destino?", respuesta, True, False, "", False, False, True, False) Then
                     ' A non-numeric answer makes CInt throw, which is reported by the outer Catch.
                     ' Zero or negative line numbers move nothing.
-                    Dim linea As Integer = CInt(r3)
+                    Dim linea As Integer = CInt(respuesta)
                     If linea > 0 Then
-                        Dim mn As Integer = 0
+                        Dim cambiados As Integer = 0
                         Dim fallo As Integer = 0
 
                         For i As Integer = 0 To StrGrDetalle2.StrGr.Rows.Count() - 1
@@ -32,14 +32,14 @@ Partial Class FAlbCEditar
                                 ' selected element is moved on its own, so some can succeed while
                                 ' others fail.
                                 If StrT.Doc.AlbC.CambiarLineaElemento(_CodigoPedido, StrGrDetalle2.StrGr(0, i).Value.ToString(), linea) Then
-                                    mn += 1
+                                    cambiados += 1
                                 Else
                                     fallo += 1
                                 End If
                             End If
                         Next
 
-                        Dim mensaje As String = mn & " elementos cambiados"
+                        Dim mensaje As String = cambiados & " elementos cambiados"
                         If fallo > 0 Then mensaje += vbNewLine & fallo & " FALLOS ***** "
 
                         MsgBox(mensaje)
