@@ -329,8 +329,7 @@ Namespace StrTrazabilidad
                     en.FechaMatanza = FechaSacrificio
                 End If
 
-                Dim fczz As String = frmDatosOrigen.FechaCongelacion
-                en.AsignarDatosTrazabilidad_(PaisOrigenEar, PaisCri, PaisMat, NrsMat, PaisDes, NrsDes, Lote, Lote2, FechaSacrificio, _NumeroCanal, CrotalOrigen, TCrotalPropio.Text, FechaProduccion, FechaCaducidad, fczz)
+                en.AsignarDatosTrazabilidad_(PaisOrigenEar, PaisCri, PaisMat, NrsMat, PaisDes, NrsDes, Lote, Lote2, FechaSacrificio, _NumeroCanal, CrotalOrigen, TCrotalPropio.Text, FechaProduccion, FechaCaducidad, frmDatosOrigen.FechaCongelacion)
                 If _Operacion = TiposOperacion.Recepcion AndAlso Not frmDatosOrigen.LoteOrigen = "" Then
                     en.LoteOrigen = frmDatosOrigen.LoteOrigen
                 End If
