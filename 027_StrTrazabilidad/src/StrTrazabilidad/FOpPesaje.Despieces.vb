@@ -56,14 +56,14 @@ Partial Friend Class FOpPesaje
                                              ByRef Elem As Elemento, ByRef ContadorDespiece As Integer,
                                              ByRef PadreDespiece As String) As Boolean
         Try
-            Dim acm As Integer
+            Dim piezasPorCaja As Integer
             If ChAgruparPorDespiece.Checked = False Or (Despiece = "") Then
                 Exit Function
             End If
-            ' acm is the number of pieces one parent box holds. A box is open while it holds fewer
-            ' than acm pieces.
-            PadreDespiece = StrT.Datos.Articulos.Despieces.DimePadre(Despiece, CodArticulo, acm)
-            If PadreDespiece = "" Or acm <= 0 Then
+            ' piezasPorCaja is the number of pieces one parent box holds. A box is open while it
+            ' holds fewer than piezasPorCaja pieces.
+            PadreDespiece = StrT.Datos.Articulos.Despieces.DimePadre(Despiece, CodArticulo, piezasPorCaja)
+            If PadreDespiece = "" Or piezasPorCaja <= 0 Then
                 Exit Function
             End If
 
@@ -88,8 +88,8 @@ Partial Friend Class FOpPesaje
             Else
 
                 ' Counters come in ascending order, so the lowest open box is filled first.
-                ' Example: with acm=6, counter 1203 holding 6 pieces and 1204 holding 4, the piece
-                ' goes to 1204.
+                ' Example: with piezasPorCaja=6, counter 1203 holding 6 pieces and 1204 holding 4, the
+                ' piece goes to 1204.
                 For Each dr As DataRow In tb.Rows
                     Dim Cont As Integer
                     Cont = _Sesion.Db.A_Integer(dr(0))
@@ -104,7 +104,7 @@ Partial Friend Class FOpPesaje
                     If Not (vcm Is Nothing) Then
                         Dim actual As Integer
                         actual = CInt(_Sesion.Db.A_Integer(vcm(0)))
-                        If actual < acm Then
+                        If actual < piezasPorCaja Then
                             Elem.Cont_ET = Cont
                             ContadorDespiece = Cont
                             ' Links the piece to the earliest record scanned today in this lot

@@ -450,9 +450,9 @@ Namespace StrTrazabilidad
 
                         ' A non-zero ClasifCalleForzada overrides every lane found above. It is
                         ' applied last for that reason.
-                        Dim fv As Integer = ST.Core.ParametroConfiguracion("ClasifCalleForzada").A_Integer
-                        If Not fv = 0 Then
-                            NumVia = fv
+                        Dim viaForzada As Integer = ST.Core.ParametroConfiguracion("ClasifCalleForzada").A_Integer
+                        If Not viaForzada = 0 Then
+                            NumVia = viaForzada
                         End If
                     End If
                 End If
@@ -546,19 +546,19 @@ Namespace StrTrazabilidad
                                 lineaPedidoVenta = LVArticulos.SelectedItems(0).SubItems(8).Text.A_Integer
                             End If
 
-                            Dim l3 As Boolean
+                            Dim incrementarUnPalet As Boolean
                             Select Case Visor1.Logistica.TipoRegistro.ToString
                                 ' Pallet and box record types (PL, CT and CR) are passed to the
                                 ' delivery note as a flag.
                                 Case "PL", "CT", "CR"
-                                    l3 = True
+                                    incrementarUnPalet = True
                                 Case Else
-                                    l3 = False
+                                    incrementarUnPalet = False
                             End Select
 
 
                             ' A delivery note error is only reported. The element stays saved.
-                            If Not ST.Core.Empresa.Docs.AlbV.ExpedicionPorId(_CodPedidoVenta, lineaPedidoVenta, NuevoId, l3) Then
+                            If Not ST.Core.Empresa.Docs.AlbV.ExpedicionPorId(_CodPedidoVenta, lineaPedidoVenta, NuevoId, incrementarUnPalet) Then
                                 ST.Core.Utilidades.W_Ko("Error rellenando el albaran")
                             Else
                                 SW.Util.DarMensaje("Exp. OK")
