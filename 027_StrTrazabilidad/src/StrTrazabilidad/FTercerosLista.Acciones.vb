@@ -11,7 +11,7 @@ Partial Friend Class FTercerosLista
     Private Sub SelCambiarAgenteMenu_Click(sender As Object, e As EventArgs) Handles SelCambiarAgenteMenu.Click
         Try
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     ' Partner rows are keyed by COD_TERCERO, while site rows need COD_TERCERO,
                     ' COD_CENTRO and COD_TIPO. Contacts have no bulk change.
                     StrT.Datos.CambiarSeleccion( _
@@ -20,14 +20,14 @@ Partial Friend Class FTercerosLista
                        "AGENTE", "Agente", True, "", "", _
                        "COD_TERCERO", LInfo)
 
-                Case 1
+                Case Tabs.Centros
                     StrT.Datos.CambiarSeleccion( _
                       SeleccionCentros(), _
                       _ST.Core.Empresa.TablaCentros, _
                       "AGENTE", "Agente", True, "", "", _
                       "COD_TERCERO,COD_CENTRO,COD_TIPO", LInfo)
 
-                Case 2
+                Case Tabs.Contactos
                     MsgBox("Seleccione antes los terceros o centros")
             End Select
         Catch ex As Exception
@@ -38,21 +38,21 @@ Partial Friend Class FTercerosLista
     Private Sub SelCambiarRutaMenu_Click(sender As Object, e As EventArgs) Handles SelCambiarRutaMenu.Click
         Try
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     StrT.Datos.CambiarSeleccion( _
                       SeleccionTerceros(), _
                       _ST.Core.Empresa.TablaTerceros, _
                       "RUTA", "Ruta", True, "", "", _
                       "COD_TERCERO", LInfo)
 
-                Case 1
+                Case Tabs.Centros
                     StrT.Datos.CambiarSeleccion( _
                       SeleccionCentros(), _
                       _ST.Core.Empresa.TablaCentros, _
                       "Ruta", "", True, "", "", _
                       "COD_TERCERO,COD_CENTRO,COD_TIPO", LInfo)
 
-                Case 2
+                Case Tabs.Contactos
                     MsgBox("Seleccione antes los terceros o centros")
             End Select
         Catch ex As Exception
@@ -68,21 +68,21 @@ Partial Friend Class FTercerosLista
             If Campo = "" Then Exit Sub
 
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     StrT.Datos.CambiarSeleccion( _
                        SeleccionTerceros(), _
                        _ST.Core.Empresa.TablaTerceros, _
                        Campo, "", True, "", "", _
                        "COD_TERCERO", LInfo)
 
-                Case 1
+                Case Tabs.Centros
                     StrT.Datos.CambiarSeleccion( _
                       SeleccionCentros(), _
                       _ST.Core.Empresa.TablaCentros, _
                       Campo, "", True, "", "", _
                       "COD_TERCERO,COD_CENTRO,COD_TIPO", LInfo)
 
-                Case 2
+                Case Tabs.Contactos
                     MsgBox("Seleccione antes los terceros o centros")
             End Select
         Catch ex As Exception
@@ -100,7 +100,7 @@ Partial Friend Class FTercerosLista
     Private Sub TSBNuevo_Click(sender As Object, e As EventArgs) Handles TSBNuevo.Click
         Try
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     'Nuevo tercero:
                     Dim TT As String = ""
                     ' Index 1 creates a "P" partner and index 2 a "C" one; any other index leaves
@@ -110,7 +110,7 @@ Partial Friend Class FTercerosLista
                         Case 2 : TT = "C"
                     End Select
                     If StrT.Datos.Terceros.PantallaNuevo(TT, "", "") Then RellenaLV()
-                Case 1
+                Case Tabs.Centros
                     'Nuevo centro
                     Dim Terc As String = ""
                     Dim Campo As String = ""
@@ -120,7 +120,7 @@ Partial Friend Class FTercerosLista
                     Dim Cod As String = TerceroActual(Terc, Campo, Centro)
                     StrT.Datos.Terceros.Centros.PantallaNuevo(Cod, "", "")
                     RellenaLV()
-                Case 2
+                Case Tabs.Contactos
                     Dim Contacto As String = ""
                     Dim Terc As String = ""
                     Dim Centro As String = ""
@@ -137,13 +137,13 @@ Partial Friend Class FTercerosLista
     Private Sub TSBEditar_Click(sender As Object, e As EventArgs) Handles TSBEditar.Click
         Try
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     'Edita el tercero seleccionado:
                     EditarTerceroActual()
-                Case 1
+                Case Tabs.Centros
                     'Edita el centro seleccionado
                     EditarCentroActual()
-                Case 2
+                Case Tabs.Contactos
                     'Edita el contacto seleccionado
                     EditarContactoActual()
             End Select
@@ -164,13 +164,13 @@ Partial Friend Class FTercerosLista
             Tercero = TerceroActual(Tipo, Centro, Contacto)
 
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     'Borra el tercero seleccionado:
                     If StrT.Datos.Terceros.Borrar(Tercero, True) Then
                         MsgBox(Tercero & " BORRADO")
                         RellenaLV()
                     End If
-                Case 1
+                Case Tabs.Centros
                     'Borra el centro seleccionado
                     If Centro <> "" And Tercero <> "" And Tipo <> "" Then
 
@@ -182,7 +182,7 @@ Partial Friend Class FTercerosLista
                     Else
                         MsgBox("SELECCIONE CENTRO A BORRAR")
                     End If
-                Case 2
+                Case Tabs.Contactos
                     'Borra el contacto seleccionado
                     If Contacto <> "" Then
                         If StrT.Datos.Terceros.Contactos.Borrar(Tercero, Tipo, Centro, Contacto, True) Then
@@ -206,12 +206,12 @@ Partial Friend Class FTercerosLista
     Private Sub CopiarListaToolStripMenu_Click(sender As Object, e As EventArgs) Handles CopiarListaToolStripMenuItem.Click, CopiarListaToolStripMenu.Click
         Try
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     ' First argument False copies the whole list; the selection menu passes True.
                     _StrGridTerceros.Copiar(False, False)
-                Case 1
+                Case Tabs.Centros
                     _StrGridCentros.Copiar(False, False)
-                Case 2
+                Case Tabs.Contactos
                     _StrGridContactos.Copiar(False, False)
             End Select
         Catch ex As Exception
@@ -222,11 +222,11 @@ Partial Friend Class FTercerosLista
     Private Sub CopiarSelecciónToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopiarSelecciónToolStripMenuItem.Click
         Try
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     _StrGridTerceros.Copiar(True, False)
-                Case 1
+                Case Tabs.Centros
                     _StrGridCentros.Copiar(True, False)
-                Case 2
+                Case Tabs.Contactos
                     _StrGridContactos.Copiar(True, False)
             End Select
         Catch ex As Exception
@@ -274,7 +274,7 @@ Partial Friend Class FTercerosLista
             ' Blocking applies only to partners. The site filter is shown for the sites and
             ' contacts tabs, and each tab has its own list and report menu.
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     TSBBloquear.Visible = True
                     CoListaTerceros.Visible = True
                     CoListaCentros.Visible = False
@@ -287,7 +287,7 @@ Partial Friend Class FTercerosLista
                     TCentro.Visible = False
                     LCentro.Visible = False
 
-                Case 1
+                Case Tabs.Centros
                     TSBBloquear.Visible = False
                     CoListaTerceros.Visible = False
                     CoListaCentros.Visible = True
@@ -299,7 +299,7 @@ Partial Friend Class FTercerosLista
                     TCentro.Visible = True
                     LCentro.Visible = True
 
-                Case 2
+                Case Tabs.Contactos
                     TSBBloquear.Visible = False
                     CoListaTerceros.Visible = False
                     CoListaCentros.Visible = False
@@ -353,7 +353,7 @@ Partial Friend Class FTercerosLista
     Private Sub FichasDeTerceroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FichasDeTerceroToolStripMenuItem.Click
         Try
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     ' An empty format means no report was chosen.
                     Dim CI As ConfiguracionImpresion = _ST.Core.Utilidades.Informes.SeleccionaInformeDX("TE")
                     If CI.Formato = "" Then Exit Sub
@@ -367,11 +367,11 @@ Partial Friend Class FTercerosLista
                         If TTerce <> "" Then StrT.Datos.Terceros.ImprimirInforme(CI, TTerce)
                     Next
 
-                Case 1
+                Case Tabs.Centros
                     ' Cards are printed only from the partners tab.
                     MsgBox("Seleccione en la lista de terceros")
 
-                Case 2
+                Case Tabs.Contactos
                     MsgBox("Seleccione en la lista de terceros")
             End Select
         Catch ex As Exception
@@ -597,7 +597,7 @@ Partial Friend Class FTercerosLista
         Try
             ' Export works only from the partners tab, and a partner type must be chosen, since it
             ' decides whether each partner goes out as a customer.
-            If TabC.SelectedIndex <> 0 Then MsgBox("Seleccione en la lista de terceros") : Exit Sub
+            If TabC.SelectedIndex <> Tabs.Terceros Then MsgBox("Seleccione en la lista de terceros") : Exit Sub
             Dim EsClie As Boolean
             Select Case CoTipoCorto.SelectedIndex
                 Case 0 : MsgBox("Seleccione el tipo de tercero") : Exit Sub

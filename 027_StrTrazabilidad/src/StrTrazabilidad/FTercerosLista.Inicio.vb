@@ -137,7 +137,7 @@ Partial Friend Class FTercerosLista
             If Not _ST.Core.Sistema.EsAdministrador Then
                 ' This removes the third tab. CorrigeSqlListado chooses the grid by
                 ' TabC.SelectedIndex, so tab order and that Select Case must stay in step.
-                TabC.TabPages.RemoveAt(2)
+                TabC.TabPages.RemoveAt(Tabs.Contactos)
             End If
 
             ' The filter boxes above change before the grids exist, so the list is filled here,
@@ -177,11 +177,11 @@ Partial Friend Class FTercerosLista
             End If
 
             Select Case TabC.SelectedIndex
-                Case 0
+                Case Tabs.Terceros
                     _StrGridTerceros.PonFormato(Formatos_DS)
-                Case 1
+                Case Tabs.Centros
                     _StrGridCentros.PonFormato(Formatos_DS)
-                Case 2
+                Case Tabs.Contactos
                     _StrGridContactos.PonFormato(Formatos_DS)
             End Select
 
