@@ -84,7 +84,7 @@ Partial Public Class FMain
     End Sub
 
     Private Sub DefiniciónDeProcesosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransformacionProcesos.Click
-        Operaciones.kk_Procesos.Iniciar(Me)
+        Operaciones.Procesos.Iniciar(Me)
     End Sub
 
     Private Sub DefiniciónYSeguimientoDePartidasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefiniciónYSeguimientoDePartidasToolStripMenuItem.Click

@@ -374,13 +374,13 @@ Module ModInicio
                                     Gl_FinalizarAlCerrar = True
 
                                 Case "PROCESOS"
-                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.Iniciar(Nothing, True)
+                                    StrTrazabilidad.StrT.Operaciones.Procesos.Iniciar(Nothing, True)
 
                                 Case "PROCESOS:ENTRADA"
-                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.IniciarEntrada("", True)
+                                    StrTrazabilidad.StrT.Operaciones.Procesos.IniciarEntrada("", True)
 
                                 Case "PROCESOS:SALIDA"
-                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.IniciarSalida("", True)
+                                    StrTrazabilidad.StrT.Operaciones.Procesos.IniciarSalida("", True)
 
                                 Case "RECEPCION"
                                     StrTrazabilidad.StrT.Operaciones.Recepcion()
@@ -789,12 +789,12 @@ Module ModInicio
                                 ElseIf Opc1.StartsWith("PROCESOS:ENTRADA:", StringComparison.Ordinal) Then
                                     Opc1 = Opc1.Substring(17)
                                     Dim CodProcesoT As String = Opc1
-                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.IniciarEntrada(CodProcesoT, True)
+                                    StrTrazabilidad.StrT.Operaciones.Procesos.IniciarEntrada(CodProcesoT, True)
 
                                 ElseIf Opc1.Substring(0, 16) = "PROCESOS:SALIDA:" Then
                                     Opc1 = Opc1.Substring(16)
                                     Dim CodProcesoT As String = Opc1
-                                    StrTrazabilidad.StrT.Operaciones.kk_Procesos.IniciarSalida(CodProcesoT, True)
+                                    StrTrazabilidad.StrT.Operaciones.Procesos.IniciarSalida(CodProcesoT, True)
 
                                 ElseIf Opc1.StartsWith("ARTICULOS:EDITAR:", StringComparison.Ordinal) Then
                                     Opc1 = Opc1.Substring(17)

@@ -451,7 +451,7 @@ Partial Public Class Operaciones
         End Function
     End Class
 
-    Public Class kk_Procesos
+    Public Class Procesos
         ''' <summary>
         ''' Maximised, then modal when there is no parent, otherwise an MDI child. There is no
         ''' single-window check here, so each call opens a new copy.
