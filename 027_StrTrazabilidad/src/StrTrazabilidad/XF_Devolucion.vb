@@ -101,7 +101,7 @@ Public Class XF_Devolucion
         End Try
     End Function
 
-    Private Sub XF_AlbCDevolucion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub XF_Devolucion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             DorraLor.ClXtraEditors.ButtonEdit.CargarFuncionesMostrarF12(Me.TUbicacion)
 
@@ -231,12 +231,12 @@ Public Class XF_Devolucion
             For Each fila As DataRow In _strGridLineas.Seleccion.Rows
                 nreg += 1
                 Dim Unidades As Decimal = ModGlobal._Sesion.Db.A_Decimal(fila("Unidades"))
-                Dim Bruto As Double = ModGlobal._Sesion.Db.A_Double(fila("Neto"))
-                Dim Neto As Decimal = ModGlobal._Sesion.Db.A_Decimal(fila("Precio"))
+                Dim Neto As Double = ModGlobal._Sesion.Db.A_Double(fila("Neto"))
+                Dim Precio As Decimal = ModGlobal._Sesion.Db.A_Decimal(fila("Precio"))
 
                 Dim tipoRegistro As String = fila("TipoRegistro").ToString
                 Dim codigoArticulo As String = fila("Codigo").ToString
-                Dim tipoIva As Integer = ModGlobal._ST.Core.Empresa.Articulos.DimeTipoPrecio(codigoArticulo)
+                Dim tipoPrecio As Integer = ModGlobal._ST.Core.Empresa.Articulos.DimeTipoPrecio(codigoArticulo)
                 Dim nombreArticulo As String = fila("Nombre").ToString
                 Dim codOperacionTercero As String = ""
                 Dim coefTO As Double
@@ -245,10 +245,10 @@ Public Class XF_Devolucion
                 If _tipoDevolucion = TiposDevoluciones.AlbC Then
                     ' Units and weight are passed negated so that the document records goods going
                     ' back.
-                    StrTrazabilidad.StrT.Doc.AlbC.NuevaLinea(CodPedido, nreg, 0, 0, -Unidades, -Bruto, tipoIva, codigoArticulo, nombreArticulo, Neto, codOperacionTercero, coefTO)
+                    StrTrazabilidad.StrT.Doc.AlbC.NuevaLinea(CodPedido, nreg, 0, 0, -Unidades, -Neto, tipoPrecio, codigoArticulo, nombreArticulo, Precio, codOperacionTercero, coefTO)
                 ElseIf _tipoDevolucion = TiposDevoluciones.AlbVDeposito Then
-                    ModGlobal._ST.Core.Empresa.Docs.AlbV.GrabarLinea(CodPedido, Now, codigoArticulo, codTercero, codCentro, tipoTercero, codRegIva, -Unidades, -Bruto, Neto, -Unidades, -Bruto, 0, 0, "", "", "", False, 0, "", "")
-                    LInfo.Text = "Grabada línea " & codigoArticulo & " - " & Format(Bruto, "0.00") & " kg"
+                    ModGlobal._ST.Core.Empresa.Docs.AlbV.GrabarLinea(CodPedido, Now, codigoArticulo, codTercero, codCentro, tipoTercero, codRegIva, -Unidades, -Neto, Precio, -Unidades, -Neto, 0, 0, "", "", "", False, 0, "", "")
+                    LInfo.Text = "Grabada línea " & codigoArticulo & " - " & Format(Neto, "0.00") & " kg"
                     Refresh()
                 End If
 
@@ -272,8 +272,8 @@ Public Class XF_Devolucion
                 _strGridDetalle.GridV.SelectAll()
                 For Each filaD As DataRow In _strGridDetalle.Seleccion.Rows
                     ' Detail rows are matched to the current line on TipoRegistro, Codigo and
-                    ' Precio. Neto holds the value read from the line's Precio column.
-                    If filaD("TipoRegistro").ToString = tipoRegistro AndAlso filaD("Codigo").ToString = codigoArticulo AndAlso ModGlobal._Sesion.Db.A_Decimal(filaD("Precio")) = Neto Then
+                    ' Precio.
+                    If filaD("TipoRegistro").ToString = tipoRegistro AndAlso filaD("Codigo").ToString = codigoArticulo AndAlso ModGlobal._Sesion.Db.A_Decimal(filaD("Precio")) = Precio Then
                         Dim Id As String = filaD("Id").ToString
                         Dim unidadesForzosas As Decimal = ModGlobal._Sesion.Db.A_Decimal(filaD("NetoIni"))
                         Dim kgneto As Decimal = ModGlobal._Sesion.Db.A_Decimal(filaD("Neto"))
@@ -848,7 +848,7 @@ Public Class XF_Devolucion
         Vaciar()
     End Sub
 
-    Private Sub XF_AlbCDevolucion_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub XF_Devolucion_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             If Not _strGridDetalle Is Nothing Then _strGridDetalle.VaciarLista()
 
@@ -897,7 +897,7 @@ Public Class XF_Devolucion
         End Try
     End Sub
 
-    Private Sub XF_AlbCDevolucion_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub XF_Devolucion_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F3
@@ -911,7 +911,7 @@ Public Class XF_Devolucion
     End Sub
 
 
-    Private Sub XF_AlbCDevolucion_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+    Private Sub XF_Devolucion_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         Try
             If TId.Enabled Then
                 TId.Focus()
