@@ -8,25 +8,25 @@ Public Class XF_Doc
   Private Sub PictIzquierda_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles PictIzquierda.Paint
     Try
 
-      Dim AzulCl As Color
-      Dim AzulOs As Color
+      Dim ColorSuperior As Color
+      Dim ColorInferior As Color
 
       ' Types other than the two customer-deposit kinds fall back to white and black.
       Select Case z_Docu.Tipo
         Case StrT.Docu.Tipos.DepCli_E
-          AzulCl = Color.IndianRed
-          AzulOs = Color.Orange
+          ColorSuperior = Color.IndianRed
+          ColorInferior = Color.Orange
         Case StrT.Docu.Tipos.DepCli_S
-          AzulCl = Color.SpringGreen
-          AzulOs = Color.DarkGreen
+          ColorSuperior = Color.SpringGreen
+          ColorInferior = Color.DarkGreen
         Case Else
-          AzulCl = Color.White
-          AzulOs = Color.Black
+          ColorSuperior = Color.White
+          ColorInferior = Color.Black
       End Select
 
       Using fuente As New Font("Arial Black", 30, FontStyle.Bold)
 
-        SL.Dibujo.RellenaEfectoGradiente(e.Graphics, e.Graphics.ClipBounds, AzulCl, AzulOs, Drawing2D.LinearGradientMode.Vertical, z_Docu.NombreTipoDocumento, 0, 0, fuente, Nothing)
+        SL.Dibujo.RellenaEfectoGradiente(e.Graphics, e.Graphics.ClipBounds, ColorSuperior, ColorInferior, Drawing2D.LinearGradientMode.Vertical, z_Docu.NombreTipoDocumento, 0, 0, fuente, Nothing)
       End Using
 
     Catch ex As Exception
