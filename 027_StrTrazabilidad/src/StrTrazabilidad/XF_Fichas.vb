@@ -202,10 +202,10 @@ Public Class XF_Fichas
 
     Private Sub BBI_FichaAbrir_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BBI_FichaAbrir.ItemClick
         Try
-            Dim [oF] As String = Me.z_Ficha.Fichas.WinPantallaSeleccionarCodigo("{Codigo},{Nombre}")
+            Dim codigoFicha As String = Me.z_Ficha.Fichas.WinPantallaSeleccionarCodigo("{Codigo},{Nombre}")
             ' An empty selection keeps the current card as it is.
-            If [oF] <> "" Then
-                Me.z_Ficha = New ClFicha(Me.z_Ficha.Conexion, [oF])
+            If codigoFicha <> "" Then
+                Me.z_Ficha = New ClFicha(Me.z_Ficha.Conexion, codigoFicha)
                 Me.RellenaFicha()
 
             End If
