@@ -288,7 +288,7 @@ Public Class XF_ImportarDeSgi
                             Return False
                         End If
 
-                        Dim strTercero As String = ""
+                        Dim tipoTercero As String = ""
 
                         ' Maquilas use a fixed client from the configuration parameters instead of
                         ' the client of the STR order. An empty MaquilaSgiCliente1 stops the
@@ -299,10 +299,10 @@ Public Class XF_ImportarDeSgi
                                 MsgBox("Cliente no definido en el parámetro: MaquilaSgiCliente1")
                                 Return False
                             End If
-                            strTercero = ModGlobal._ST.Core.ParametroConfiguracion("MaquilaSgiTipoCli1")
+                            tipoTercero = ModGlobal._ST.Core.ParametroConfiguracion("MaquilaSgiTipoCli1")
                             centro = ModGlobal._ST.Core.ParametroConfiguracion("MaquilaSgiCentroCli1")
                         Else
-                            tercero = ModGlobal._ST.Core.Empresa.Docs.AlbV.DimeTercero(codPedidoStr, strTercero, centro)
+                            tercero = ModGlobal._ST.Core.Empresa.Docs.AlbV.DimeTercero(codPedidoStr, tipoTercero, centro)
                         End If
 
                         Dim codStep As Integer
@@ -344,7 +344,7 @@ Public Class XF_ImportarDeSgi
                                 MsgBox("Ha habido errores importando las líneas del albarán.")
                             End If
                         Else
-                            Return AlbVGrabarNuevo(DR, tercero, centro, strTercero)
+                            Return AlbVGrabarNuevo(DR, tercero, centro, tipoTercero)
                         End If
 
                     Else
@@ -843,13 +843,13 @@ Public Class XF_ImportarDeSgi
                 If Not qty_actual = 0 Or ChMaquilas.Checked = False Then
                     ' GrabarLinea's return value is the line number used as SIGES_NMLINEA for the
                     ' box and container update. A zero is treated as failure at 1304.
-                    Dim codPedido2 As Integer = ModGlobal._ST.Core.Empresa.Docs.AlbV.GrabarLinea(codPedidoStr, fechaEntrega, codArticulo, cliente, centro, tipoCliente, "", 0, 0, Precio, cajasReales, kgReales, 0, 0, "STEP" & coStep.ToString, Descripcion, "", False, 0)
+                    Dim lineaGrabada As Integer = ModGlobal._ST.Core.Empresa.Docs.AlbV.GrabarLinea(codPedidoStr, fechaEntrega, codArticulo, cliente, centro, tipoCliente, "", 0, 0, Precio, cajasReales, kgReales, 0, 0, "STEP" & coStep.ToString, Descripcion, "", False, 0)
                     Dim sql2 As String = "UPDATE " & ModGlobal._ST.Core.Empresa.Docs.AlbV.Lineas.Tabla & " SET"
                     sql2 += " NumCajas=" & Format(num_boxes, "") & ",NumContenedores=" & Format(num_cont, "")
-                    sql2 += "  WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(codPedidoStr) & " AND SIGES_NMLINEA=" & codPedido2
+                    sql2 += "  WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(codPedidoStr) & " AND SIGES_NMLINEA=" & lineaGrabada
                     If _Sesion.Db.EjecutarSql(sql2) Then
                     End If
-                    If codPedido2 Then
+                    If lineaGrabada Then
                         cl_correctas += 1
                     Else
                         cl_incorrectas += 1
@@ -933,8 +933,8 @@ Public Class XF_ImportarDeSgi
 
                 If coType = "C" Then
 
-                    Dim codPedido2 As Integer = ModGlobal._ST.Core.Empresa.Docs.AlbV.GrabarLinea(codPedidoStr, fechaEntrega, envase, cliente, centro, tipoCliente, "", 0, 0, 0, cantidad, 0, 0, 0, "STEP" & coStep.ToString, descripcion, "", False, 0)
-                    If codPedido2 Then
+                    Dim lineaGrabada As Integer = ModGlobal._ST.Core.Empresa.Docs.AlbV.GrabarLinea(codPedidoStr, fechaEntrega, envase, cliente, centro, tipoCliente, "", 0, 0, 0, cantidad, 0, 0, 0, "STEP" & coStep.ToString, descripcion, "", False, 0)
+                    If lineaGrabada Then
                         l_correctas += 1
                     Else
                         l_incorrectas += 1
@@ -1276,7 +1276,7 @@ Public Class XF_ImportarDeSgi
             Dim ok As Boolean = True
             Dim codPedidoSGI As Integer = _Sesion.Db.A_Integer(dr("CO_ID"))
             Dim coStep As Integer = StrExtensiones.Extensiones.A_Integer(dr("CO_STEP").ToString)
-            Dim st As String = "CO_ID:" & codPedidoSGI & "-" & Format(coStep, "000") & " "
+            Dim lineaLog As String = "CO_ID:" & codPedidoSGI & "-" & Format(coStep, "000") & " "
             Dim coType As String = dr("CO_TYPE").ToString
 
             Select Case coType
@@ -1284,10 +1284,10 @@ Public Class XF_ImportarDeSgi
                     ' This uses the row's own step, while the import looks up step 1.
                     Dim codPedidoStr As String = AlbVDimeCodPedidoStr(codPedidoSGI, coStep)
                     If codPedidoStr = "" Then
-                        st += "No encontrado en STR"
+                        lineaLog += "No encontrado en STR"
                         ok = False
                     Else
-                        st += "STR:" & codPedidoStr
+                        lineaLog += "STR:" & codPedidoStr
                     End If
 
                     ' The SGI side counts only lines with a nonzero quantity.
@@ -1300,7 +1300,7 @@ Public Class XF_ImportarDeSgi
 
                     Dim DR_SGI As DataRow = ModGlobal._ST.Core.SGI.DB_Planta(_planta).DimeDataRow(sql)
                     If DR_SGI Is Nothing Then
-                        st += " Error obteniendo líneas en SGI"
+                        lineaLog += " Error obteniendo líneas en SGI"
                         ok = False
                     Else
                         Dim nLineasSGI As Integer = StrExtensiones.Extensiones.A_Integer_O(DR_SGI(0))
@@ -1316,7 +1316,7 @@ Public Class XF_ImportarDeSgi
                         sql += " AND (L.UD_REAL<>0 OR L.KG_REAL<>0) AND COALESCE(A.EsEnvase,0)=0"
                         Dim DR_STR As DataRow = _Sesion.Db.DimeDataRow(sql)
                         If DR_STR Is Nothing Then
-                            st += " Error obteniendo líneas en STR"
+                            lineaLog += " Error obteniendo líneas en STR"
                             ok = False
                         Else
 
@@ -1325,29 +1325,29 @@ Public Class XF_ImportarDeSgi
                             ' The totals may differ by up to 0.01, so 100.004 against 100.00
                             ' passes.
                             If nLineasSGI = nLineasSTR AndAlso Math.Abs(QtySGI - QtySTR) <= 0.01 Then
-                                st += " NºLineas:" & nLineasSTR.ToString
+                                lineaLog += " NºLineas:" & nLineasSTR.ToString
                                 If StrT.Doc.AlbV.EstaAnulado(codPedidoStr) Then
-                                    st += " ANULADO EN STR"
+                                    lineaLog += " ANULADO EN STR"
                                     ok = False
                                 End If
                             Else
-                                st += " NºLinSGI:" & nLineasSGI.ToString & " (" & Format(QtySGI, "0.##") & ")"
-                                st += " NºLinSTR:" & nLineasSTR.ToString & " (" & Format(QtySTR, "0.##") & ")"
+                                lineaLog += " NºLinSGI:" & nLineasSGI.ToString & " (" & Format(QtySGI, "0.##") & ")"
+                                lineaLog += " NºLinSTR:" & nLineasSTR.ToString & " (" & Format(QtySTR, "0.##") & ")"
                                 ok = False
                             End If
                         End If
                     End If
                 Case Else
-                    st += "No disponible en compras"
+                    lineaLog += "No disponible en compras"
                     ok = False
             End Select
 
             If ok Then
-                st = "OK-" & st
+                lineaLog = "OK-" & lineaLog
             Else
-                st = "***ERROR***-" & st
+                lineaLog = "***ERROR***-" & lineaLog
             End If
-            If Not ok Then fLog.NuevaLinea(st)
+            If Not ok Then fLog.NuevaLinea(lineaLog)
             Return ok
         Catch ex As Exception
             SW.Util.MostrarError(ex)
