@@ -178,10 +178,10 @@ Public Class XF_Inventario
     End Function
     Private Function GenerarLineas() As Boolean
         Try
-            Dim SQL As String = "Almacen=" & _Sesion.Db.SQL.PonComillas(ClXtraEditors.SearchLookupEdit.ValorSeleccionado(SL_Almacen))
+            Dim Filtro As String = "Almacen=" & _Sesion.Db.SQL.PonComillas(ClXtraEditors.SearchLookupEdit.ValorSeleccionado(SL_Almacen))
             ' Uses the date as typed in TFecha, not the parsed Fecha. The warehouse is the one
             ' validated in Grabar.
-            Dim SQLArticulo As String = _ST.Core.Empresa.Almacen.PorSaldos.SqlStock(TFecha.Text, SQL)
+            Dim SQLArticulo As String = _ST.Core.Empresa.Almacen.PorSaldos.SqlStock(TFecha.Text, Filtro)
             Dim Tabla As DataTable = _Sesion.Db.DataTable(SQLArticulo, Nothing, "Table", False)
             If Tabla IsNot Nothing Then
                 Dim row As DataRow
