@@ -129,11 +129,11 @@ Friend Class XF_PesajePorTipos
 
             Dim DTArticulos As DataTable
             DTArticulos = _Sesion.Db.DataTable(Sql, Nothing, "Art", False)
-            Dim tam As Integer = 0
+            Dim columnaTag As Integer = 0
             ' Passes 3 only for parte queries, whose rows carry LINEA as a fourth column.
-            If _Parte <> "" Then tam = 3
+            If _Parte <> "" Then columnaTag = 3
 
-            __XtraLayout.SH_RellenaBotones(LayoutArticulos, DTArticulos, AddressOf BArticulo_Click, _CoefW, _CoefH, _CoefF, tam, __XtraLayout.tiposBotones.Normal)
+            __XtraLayout.SH_RellenaBotones(LayoutArticulos, DTArticulos, AddressOf BArticulo_Click, _CoefW, _CoefH, _CoefF, columnaTag, __XtraLayout.tiposBotones.Normal)
 
             ' Article buttons are taken to start at control index 4, one per row in query order.
             ' If the count differs, no button is coloured.
@@ -233,8 +233,8 @@ Friend Class XF_PesajePorTipos
             SoloConPiezas = True
             RellenaTipos = _ST.Core.Empresa.Articulos.WinRellenaLayoutTipos(_tipoGrupo, _Parte, _ordenProd, _CodArticulos, LayoutTipos, AddressOf CheckTipo_Click, _NTipos, _CoefW, _CoefH, _CoefF, If(_FPesaje.Operacion = FOpPesaje.TiposOperacion.Piezas, "COD_PIEZAS", "COD_CAJAS"))
 
-        Catch sq As Exception
-            Util.MostrarError(sq, "")
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
             ' Nothing in a Boolean function yields False.
             Return Nothing
         End Try
@@ -287,13 +287,13 @@ Friend Class XF_PesajePorTipos
                 Else
                     CodArticulo = _FPesaje.TCodArticulo.Text
                     _FPesaje.Visor.Logistica.CodArticulo = CodArticulo
-                    Dim la_piezas As String = ""
-                    ' The box count is asked only for TipoRegistro 4 with a TipoCaja set.
+                    Dim cajas As String = ""
+                    ' The box count is asked only for pallet records (PL) with a TipoCaja set.
                     ' Cancelling leaves NumeroCajas unchanged.
-                    If _FPesaje.Visor.Logistica.TipoRegistro = 4 Then
+                    If _FPesaje.Visor.Logistica.TipoRegistro = TiposRegistros.tiposRegistro.PL Then
                         If _FPesaje.Visor.TipoCaja <> "" Then
-                            If Util.StrInputBox("Nº de cajas", la_piezas, True, False, "", False, False, True, False) Then
-                                _FPesaje.Visor.NumeroCajas = la_piezas.A_Integer
+                            If Util.StrInputBox("Nº de cajas", cajas, True, False, "", False, False, True, False) Then
+                                _FPesaje.Visor.NumeroCajas = cajas.A_Integer
                             End If
 
                         End If
@@ -312,18 +312,18 @@ Friend Class XF_PesajePorTipos
                 _FPesaje.CambiarCodArticulo("")
             Else
                 If parteLinea <> "" Then
-                    Dim xx As Boolean = False
+                    Dim encontrado As Boolean = False
                     _FPesaje.LVArticulos.SelectedItems.Clear()
                     For Each i As ListViewItem In _FPesaje.LVArticulos.Items
                         ' SubItems(4) must hold the same line value used as the button Tag.
                         If i.SubItems.Item(4).Text = parteLinea Then
                             i.Selected = True
                             _FPesaje.LVArticulos.Refresh()
-                            xx = True
+                            encontrado = True
                             Exit For
                         End If
                     Next
-                    If xx Then
+                    If encontrado Then
                         'Esto es para que me pregunte el numero de etiquetas aunque no escoja 
                         Dim numEtiquetas_ As Integer = 1
                         If ChRistra.Checked Then
