@@ -90,15 +90,15 @@ Friend Class XF_PesajePorVoz
                 ' One extra slot when a prefix word is set, so the grammar also recognizes the
                 ' prefix. For example, 4 voice names plus a prefix give indices 0 to 4, with the
                 ' prefix at 4.
-                Dim d(dt.Rows.Count - 1 + nPrefijos) As String
+                Dim palabras(dt.Rows.Count - 1 + nPrefijos) As String
                 Dim n As Integer = 0
                 For Each dr As DataRow In dt.Rows
-                    d(n) = dr(0).ToString
+                    palabras(n) = dr(0).ToString
                     n += 1
                 Next
-                If nPrefijos = 1 Then d(n) = _prefijoPieza
-                Dim dcc As Grammar = _StrVoz.GeneraGramatica("PIEZAS", d)
-                If _StrVoz.CargarGramatica(dcc, True) Then
+                If nPrefijos = 1 Then palabras(n) = _prefijoPieza
+                Dim gramatica As Grammar = _StrVoz.GeneraGramatica("PIEZAS", palabras)
+                If _StrVoz.CargarGramatica(gramatica, True) Then
                     DarMensaje("gramatica OK")
                 End If
             End If
@@ -138,16 +138,16 @@ Friend Class XF_PesajePorVoz
 
     Private Function Procesar() As Boolean
         Try
-            Dim C As String = TComando.Text.ToUpper()
-            If C = "" Then
+            Dim comando As String = TComando.Text.ToUpper()
+            If comando = "" Then
                 Exit Function
-            ElseIf C = _prefijoPieza.ToUpper() Then
+            ElseIf comando = _prefijoPieza.ToUpper() Then
                 CambiarColor(Color.LightGreen)
                 _prefijoIniciado = True
                 TComando.Text = ""
                 System.Media.SystemSounds.Asterisk.Play()
                 Return True
-            ElseIf C = "DETENER" Then
+            ElseIf comando = "DETENER" Then
                 ' Checked before the prefix gate, so "DETENER" works at any time.
                 LComando_Click(Nothing, Nothing)
                 Return True
@@ -289,13 +289,13 @@ Friend Class XF_PesajePorVoz
                 sql += " ORDER BY A.COD_ARTICULO"
             End If
             _dtArticulos = _Sesion.Db.DataTable(sql, Nothing, "Art", False)
-            Dim Orden As Integer = 0
-            If _Parte <> "" Then Orden = 2
+            Dim columnaTag As Integer = 0
+            If _Parte <> "" Then columnaTag = 2
             If _dtArticulos IsNot Nothing Then
                 ' A single result is preselected, and Procesar falls back on it.
                 If _dtArticulos.Rows.Count = 1 Then _Articulo = _dtArticulos.Rows(0)(0).ToString
             End If
-            Return SH_RellenaBotones(LayoutArticulos, _dtArticulos, AddressOf BArticulo_Click, _CoefW, _CoefH, _CoefF, Orden, tiposBotones.Normal)
+            Return SH_RellenaBotones(LayoutArticulos, _dtArticulos, AddressOf BArticulo_Click, _CoefW, _CoefH, _CoefF, columnaTag, tiposBotones.Normal)
         Catch ex As Exception
             MostrarError(ex, "")
         End Try
