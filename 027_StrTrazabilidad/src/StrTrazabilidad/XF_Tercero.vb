@@ -193,7 +193,7 @@ Public Class XF_Tercero
             Dim Telefono1 As String = ""
             Dim Telefono2 As String = ""
             Dim Email As String = ""
-            Dim Weeb As String = ""
+            Dim Web As String = ""
 
 
             ' "..Código.." is the designer placeholder text, so it counts as no partner selected.
@@ -224,10 +224,10 @@ Public Class XF_Tercero
                     ' CP "28001", población "Madrid", país "España". They give "C/ Mayor 5, esc.B,
                     ' 3A" and then "28001 Madrid" on the next line.
                     Direccion = (DrTercero("SIGLA").ToString & " " & DrTercero("DIRECCION").ToString & " " & DrTercero("NUMERO").ToString).Trim
-                    Dim w1 As String = DrTercero("Escalera").ToString
-                    If w1 <> "" Then Direccion &= ", esc." & w1
-                    Dim w2 As String = DrTercero("Piso").ToString & DrTercero("Letra").ToString
-                    If w2 <> "" Then Direccion &= ", " & w2
+                    Dim escalera As String = DrTercero("Escalera").ToString
+                    If escalera <> "" Then Direccion &= ", esc." & escalera
+                    Dim pisoLetra As String = DrTercero("Piso").ToString & DrTercero("Letra").ToString
+                    If pisoLetra <> "" Then Direccion &= ", " & pisoLetra
 
                     Dim PolidustrialComplementos As String = DrTercero("POL_INDUSTRIAL").ToString
                     If PolidustrialComplementos <> "" Then
@@ -255,7 +255,7 @@ Public Class XF_Tercero
                     AdminMovil = DrTercero("ADMON_MOVIL").ToString
                     AdminEmail = DrTercero("ADMON_EMAIL").ToString
                     Email = DrTercero("EMAIL").ToString
-                    Weeb = DrTercero("WWW").ToString
+                    Web = DrTercero("WWW").ToString
                     Telefono1 = DrTercero("TELEFONO1").ToString
                     Telefono2 = DrTercero("TELEFONO2").ToString
 
@@ -277,7 +277,7 @@ Public Class XF_Tercero
             TEmail.Text = Email
             TTelefono1.Text = Telefono1
             TTelefono2.Text = Telefono2
-            Twww.Text = Weeb
+            Twww.Text = Web
 
         Catch ex As Exception
         End Try
@@ -353,10 +353,10 @@ Public Class XF_Tercero
     Private Sub TEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TEmail.Click, TContactoEmail.Click,
         TContactoAdminEmail.Click
         Try
-            Dim Comprobante As String = CType(sender, Control).Text
+            Dim email As String = CType(sender, Control).Text
 
-            If Comprobante <> "" Then
-                _ST.Core.Utilidades.W_PantallaNuevoEMail(Comprobante)
+            If email <> "" Then
+                _ST.Core.Utilidades.W_PantallaNuevoEMail(email)
             End If
 
         Catch ex As Exception
