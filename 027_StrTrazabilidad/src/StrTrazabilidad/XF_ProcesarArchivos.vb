@@ -6,7 +6,7 @@ Imports SL
 Namespace StrTrazabilidad
 Public Class XF_ProcesarArchivos
     Dim _iniciado As Boolean
-    Dim _bk As Color
+    Dim _colorFondo As Color
     Dim _numeroMaximoFilas As Integer = 1000
 
 #Region "Inicio"
@@ -21,7 +21,7 @@ Public Class XF_ProcesarArchivos
     Private Sub XF_ProcesarArchivos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Control.CheckForIllegalCrossThreadCalls = False
-            _bk = Me.BackColor
+            _colorFondo = Me.BackColor
 
             BBI_NMaxFilas.Caption = "Nº máximo filas:" + _numeroMaximoFilas.ToString
         Catch x As Exception
@@ -42,22 +42,22 @@ Public Class XF_ProcesarArchivos
             Dim accion As String = _Sesion.UtilidadProcesoArchivos.Accion(proceso)
 
             If archivo <> "" Then
-                Dim vrs = _Sesion.UtilidadProcesoArchivos.Variables(proceso, archivo)
+                Dim variables = _Sesion.UtilidadProcesoArchivos.Variables(proceso, archivo)
 
-                Dim c = 0
+                Dim iteraciones = 0
                 While InStr(accion, "{{") > 0
-                    c += 1
-                    If c > 100 Then
+                    iteraciones += 1
+                    If iteraciones > 100 Then
                         MsgBox("Se han alcanzado 1000 iteraciones!!" & vbCrLf & accion)
                         Exit While
                     End If
 
 
-                    Dim tx = accion.STR_TextoEntreTexto("{{", "}}", 0)
-                    If vrs IsNot Nothing Then
-                        For Each x In vrs
-                            If x.Item1.ToUpper = tx.ToUpper Then
-                                accion = accion.Replace("{{" & tx & "}}", x.Item2)
+                    Dim nombreVariable = accion.STR_TextoEntreTexto("{{", "}}", 0)
+                    If variables IsNot Nothing Then
+                        For Each x In variables
+                            If x.Item1.ToUpper = nombreVariable.ToUpper Then
+                                accion = accion.Replace("{{" & nombreVariable & "}}", x.Item2)
                             End If
                         Next
                     End If
@@ -75,11 +75,11 @@ Public Class XF_ProcesarArchivos
                                 Select Case accion.Substring(0, 11).ToUpper
                                     Case "STRT_UBICA:"
                                         accion = accion.Substring(11)
-                                        Dim par = Datos.VCad(accion, ":")
+                                        Dim ubicacion = Datos.VCad(accion, ":")
                                         Dim unicode = Datos.VCad(accion, ":")
-                                        If par <> "" And unicode <> "" Then
+                                        If ubicacion <> "" And unicode <> "" Then
                                             Dim _msgError As String = ""
-                                            _ST.Core.Empresa.ProduccionElementos.CambiarUbicacion(unicode, par, False, _msgError, "", "")
+                                            _ST.Core.Empresa.ProduccionElementos.CambiarUbicacion(unicode, ubicacion, False, _msgError, "", "")
                                         End If
                                 End Select
                         End Select
@@ -161,7 +161,7 @@ Public Class XF_ProcesarArchivos
 
 
     Private Function detener() As Boolean
-        Me.BackColor = _bk
+        Me.BackColor = _colorFondo
 
         _Sesion.UtilidadProcesoArchivos.detener()
         _iniciado = False
