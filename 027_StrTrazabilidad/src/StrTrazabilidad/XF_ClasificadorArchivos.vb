@@ -255,14 +255,14 @@ Friend Class XF_ClasificadorArchivos
 
     Private Function NuevoLog(texto As String) As Boolean
         Try
-            Dim d As String = Format(Now, "dd/MM/yyyy HH:mm:ss") & " - " & texto
+            Dim lineaLog As String = Format(Now, "dd/MM/yyyy HH:mm:ss") & " - " & texto
             ' Watcher events arrive on a worker thread. Invoke repeats this call with the same
             ' text on the UI thread, where the controls of both forms are touched.
             If ListaLog.InvokeRequired Then
                 Dim x As New Func(Of String, Boolean)(AddressOf NuevoLog)
                 Return CBool(Me.Invoke(x, New Object() {(texto)}))
             Else
-                ListaLog.Items.Insert(0, d)
+                ListaLog.Items.Insert(0, lineaLog)
 
                 ' Only lines prefixed "-> " are parsed and saved; status and error messages are
                 ' only listed.
