@@ -29,8 +29,7 @@ Public Class __GraficoTrazabilidadDocs
     ''' </summary>
     Public ReadOnly Property R As RectangleF
         Get
-            Dim rVuelta As New RectangleF(0, 0, PictBox.Width, PictBox.Height)
-            Return rVuelta
+            Return New RectangleF(0, 0, PictBox.Width, PictBox.Height)
         End Get
     End Property
 
@@ -904,20 +903,20 @@ Public Class __GraficoTrazabilidadDocs
                 ' field per line. Once replaced it no longer starts with "SQL:", so later calls do
                 ' not query again.
                 If InfoDoc.Length > 3 AndAlso InfoDoc.Substring(0, 4) = "SQL:" Then
-                    Dim d = db.DimeValorCampos(InfoDoc)
+                    Dim valores = db.DimeValorCampos(InfoDoc)
                     ' When the lookup returns Nothing, this exits before any child group is
                     ' visited.
-                    If d Is Nothing Then
+                    If valores Is Nothing Then
                         Return False
                     End If
-                    Dim n = d.GetUpperBound(0)
+                    Dim n = valores.GetUpperBound(0)
                     For i = 0 To n
                         If i > 0 Then
                             InfoDoc += vbLf
                         Else
                             InfoDoc = ""
                         End If
-                        InfoDoc += d(i).ToString
+                        InfoDoc += valores(i).ToString
                     Next
                 End If
             End If
@@ -1020,8 +1019,8 @@ Public Class __GraficoTrazabilidadDocs
                     For Each dr As DataRow In dt.Rows
                         Dim id = dr("COD_PEDIDO").ToString
                         Dim ref = "Referencia: " + dr("REF").ToString
-                        Dim f = dr("Fechas").ToString
-                        Dim g As New __Globo(_grafico, TiposDoc.PedV, id, f + vbCrLf + ref)
+                        Dim fechas = dr("Fechas").ToString
+                        Dim g As New __Globo(_grafico, TiposDoc.PedV, id, fechas + vbCrLf + ref)
                         l.Add(g)
                     Next
                     Return l
@@ -1124,14 +1123,14 @@ Public Class __GraficoTrazabilidadDocs
                         ' "Incluido en la " is removed from the status. With 1234.5 paid, the text
                         ' ends in "Pagado:1,234.50" in a culture with comma grouping, and a
                         ' pending amount is appended only when it is non-zero.
-                        Dim t = Replace(dr("Situación").ToString + ":", "Incluido en la ", "")
+                        Dim texto = Replace(dr("Situación").ToString + ":", "Incluido en la ", "")
                         If importeCobrado <> 0 Then
-                            t = Format(dr("FechaEfectiva"), "d") + " " + t + " " + sPagado + ":" + Format(importeCobrado, "#,###,##0.00")
+                            texto = Format(dr("FechaEfectiva"), "d") + " " + texto + " " + sPagado + ":" + Format(importeCobrado, "#,###,##0.00")
                         End If
                         If importePendiente <> 0 Then
-                            t += " Pendiente:" + Format(importePendiente, "#,###,##0.00")
+                            texto += " Pendiente:" + Format(importePendiente, "#,###,##0.00")
                         End If
-                        Dim g As New __Globo(_grafico, TiposDoc.Cobro, id, t)
+                        Dim g As New __Globo(_grafico, TiposDoc.Cobro, id, texto)
                         l.Add(g)
                     Next
                     Return l
