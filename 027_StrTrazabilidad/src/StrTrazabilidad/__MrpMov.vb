@@ -689,38 +689,38 @@ Friend Class __MrpMov
                 ' A positive stockF means the running balance is below the safety stock. Example:
                 ' stockSeg 50 and saldo 20 leave 30 short.
                 Dim stockF = stockSeg - saldo   'Si no tenemos ni una unidad (cantidad falta positiva)
-                Dim C As Decimal        'Esta es la sugerencia de compra
+                Dim cantidadSugerida As Decimal        'Esta es la sugerencia de compra
                 ' A suggestion is only built for articles with CH_RECEPCION set. For all other
-                ' articles C stays 0 and only the balance columns are written.
+                ' articles cantidadSugerida stays 0 and only the balance columns are written.
                 If stockF > 0 And chRecep Then
                     Dim minPedir As Decimal = Extensiones.A_Decimal_O(dr("C_CANTIDAD_PEDIDO_MIN"))
                     ' The order is at least the minimum order quantity, then rounded up to whole
                     ' lots. Example: 30 short, minimum 40 and lot 12 give 40, then
-                    ' Ceiling(40/12)=4 lots, so C=48.
-                    C = Math.Max(stockF, minPedir)
+                    ' Ceiling(40/12)=4 lots, so cantidadSugerida=48.
+                    cantidadSugerida = Math.Max(stockF, minPedir)
                     Dim lote As Decimal = Extensiones.A_Decimal_O(dr("C_CANTIDAD_LOTE"))
                     If lote <> 0 Then
-                        Dim n As Integer = CInt(Math.Ceiling(C / lote))
-                        C = CDec(n) * lote
+                        Dim n As Integer = CInt(Math.Ceiling(cantidadSugerida / lote))
+                        cantidadSugerida = CDec(n) * lote
                     End If
                     '¿Ya hemos comprado en el día anterior?
                     Try
 
                         ' nFila is 1-based, so dt.Rows(nFila) is the next movement. When that
                         ' movement is a purchase, no suggestion is made here. Any error in this
-                        ' check is ignored and leaves C as computed.
+                        ' check is ignored and leaves cantidadSugerida as computed.
                         If dt.Rows.Count > nFila Then
-                            If dt.Rows(nFila)("TipoMov").ToString = "Compra" Then C = 0
+                            If dt.Rows(nFila)("TipoMov").ToString = "Compra" Then cantidadSugerida = 0
                         End If
                     Catch ex As Exception
 
                     End Try
                 Else
-                    C = 0
+                    cantidadSugerida = 0
                 End If
                 ' With omitirCrearSugerencias the pass only rewrites balances and order. This
                 ' keeps the second pass from adding the same suggestions again.
-                If C > 0 And Not omitirCrearSugerencias Then    'Creamos una sugerencia
+                If cantidadSugerida > 0 And Not omitirCrearSugerencias Then    'Creamos una sugerencia
                     Dim recL As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_L"))
                     Dim recM As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_M"))
                     Dim recX As Boolean = Extensiones.A_Boolean_O(dr("MRP_Rec_X"))
@@ -750,24 +750,24 @@ Friend Class __MrpMov
                     End While
 
 
-                    Dim sd As Integer = 0   'Los días de desviación respecto a la fecha de llegada
-                    ' A date before the period start is clamped to desde, and sd records the shift
-                    ' as a negative count. Example: desde the 10th and fechac the 7th give sd =
-                    ' -3.
+                    Dim diasRetraso As Integer = 0   'Los días de desviación respecto a la fecha de llegada
+                    ' A date before the period start is clamped to desde, and diasRetraso records the
+                    ' shift as a negative count. Example: desde the 10th and fechac the 7th give
+                    ' diasRetraso = -3.
                     If fechac < desde Then
-                        sd = CInt(DateDiff(DateInterval.Day, desde, fechac))
+                        diasRetraso = CInt(DateDiff(DateInterval.Day, desde, fechac))
                         fechac = desde
                     End If
                     ' Orden nFila-1 sorts the suggestion just ahead of the row it covers when both
                     ' share a date.
-                    NuevoMovimiento(id, codArticulo, tiposMov.Sugerencia, C, ud, fechac, "SUGERENCIA", "", 0, "", nFila - 1, sd)
+                    NuevoMovimiento(id, codArticulo, tiposMov.Sugerencia, cantidadSugerida, ud, fechac, "SUGERENCIA", "", 0, "", nFila - 1, diasRetraso)
                     haySugerencias = True
                     ' The suggested quantity joins the running balance, so later rows do not
                     ' report the same shortfall again.
-                    saldo += C
+                    saldo += cantidadSugerida
                 End If
                 'Actualizamos los datos en la tabla
-                If saldoActual <> saldo Or orden <> nFila Or stockF <> cantidadF Or C <> cantidadC Then
+                If saldoActual <> saldo Or orden <> nFila Or stockF <> cantidadF Or cantidadSugerida <> cantidadC Then
                     sql = "UPDATE MRP_Mov Set Saldo=" & _DB.SQL.A_Numero(saldo)
                     ' On the pass that creates suggestions, stock rows keep Orden -10 so they stay
                     ' first on their date. With omitirCrearSugerencias they take their row
@@ -778,7 +778,7 @@ Friend Class __MrpMov
                         sql &= ",Orden=" & nFila.ToString
                     End If
                     sql &= ",CantidadFalta=" & _DB.SQL.A_Numero(stockF)
-                    sql &= ",CantidadComprar=" & _DB.SQL.A_Numero(C)
+                    sql &= ",CantidadComprar=" & _DB.SQL.A_Numero(cantidadSugerida)
                     sql &= " WHERE Id=" & id.ToString
                     sql &= " And CodArticulo=" & _DB.SQL.PonComillas(codArticulo)
                     sql &= " And Movimiento=" & movimiento.ToString
