@@ -45,7 +45,7 @@ Friend Class __UtilidadProcesoArchivos
 
         ' These are the variable definitions for this process, with the process name quoted into
         ' the filter. The file is read only if it exists.
-        Dim dt = _UtilidadProcesoArchivosVariables.DataTable("*", "Proceso=" & CType(ModGlobal._Sesion.Db, SW.__DB).SQL.PonComillas(Proceso))
+        Dim dt = _UtilidadProcesoArchivosVariables.DataTable("*", "Proceso=" & ModGlobal._Sesion.Db.SQL.PonComillas(Proceso))
 
         ' A missing file throws. Nothing is returned only when the process has no variable rows.
         If IO.File.Exists(Archivo) Then
@@ -55,9 +55,9 @@ Friend Class __UtilidadProcesoArchivos
             For Each fila As DataRow In dt.Rows
                 Dim Variable = fila.Item("Variable").ToString
                 Dim Linea = fila.Item("Linea").ToString
-                Dim Posicion = CType(ModGlobal._Sesion.Db, SW.__DB).A_Integer(fila.Item("Posicion"))
-                Dim Longitud = CType(ModGlobal._Sesion.Db, SW.__DB).A_Integer(fila.Item("Longitud"))
-                Dim Recortar = CType(ModGlobal._Sesion.Db, SW.__DB).A_Boolean(fila.Item("Recortar"))
+                Dim Posicion = ModGlobal._Sesion.Db.A_Integer(fila.Item("Posicion"))
+                Dim Longitud = ModGlobal._Sesion.Db.A_Integer(fila.Item("Longitud"))
+                Dim Recortar = ModGlobal._Sesion.Db.A_Boolean(fila.Item("Recortar"))
 
                 Dim Linea_Contenido As String = ""
                 ' Linea selects a line only when it is numeric. Otherwise the whole file content
