@@ -35,21 +35,22 @@ Friend Class __UtilidadProcesoArchivosExe
 
 
     ''' <summary>
-    ''' ds and du keep the last process and path logged by this instance. A file that keeps raising
-    ''' Changed, or is found on every tick, is logged only once until a different file is seen.
+    ''' ultimoProceso and ultimaRuta keep the last process and path logged by this instance. A file
+    ''' that keeps raising Changed, or is found on every tick, is logged only once until a different
+    ''' file is seen.
     ''' </summary>
     Private Function lanzarEvento(rutaArchivo As String, Optional tipoCambio As WatcherChangeTypes = WatcherChangeTypes.Created) As Boolean
-        Static ds As String
-        Static du As String
+        Static ultimoProceso As String
+        Static ultimaRuta As String
 
         Dim prefijo = Format(Now, "G") & " - " & _proceso
         Try
             Dim esNuevo As Boolean
             SyncLock _bloqueoUltimo
-                esNuevo = Not (ds = _proceso And du = rutaArchivo)
+                esNuevo = Not (ultimoProceso = _proceso And ultimaRuta = rutaArchivo)
                 If esNuevo Then
-                    ds = _proceso
-                    du = rutaArchivo
+                    ultimoProceso = _proceso
+                    ultimaRuta = rutaArchivo
                 End If
             End SyncLock
             If esNuevo Then
