@@ -66,21 +66,21 @@ Public Class __StrTrazabilidad
                 Next
             End If
 
-            Dim _cadenaConexion As String = ""
-            _usuarioDado = ModInicio.UsuarioDado(ParametrosInicioPrograma, _cadenaConexion)
+            Dim puestoForzado As String = ""
+            _usuarioDado = ModInicio.UsuarioDado(ParametrosInicioPrograma, puestoForzado)
             If _GrabarLog Then SL.Sistema.Archivo.GrabarTexto(ArchivoLog, Format(Now, "G") & "-Usuario dado:" & _usuarioDado, True)
 
             If LeerConfiguracion() Then
 
                 If iniciarConConfiguracionAntigua Then
                     If _core Is Nothing OrElse _core.Identificacion Is Nothing Then
-                        Dim dk = _usuarioDado
-                        If dk = "" Then dk = "{Preguntar}"
+                        Dim usuarioForzado = _usuarioDado
+                        If usuarioForzado = "" Then usuarioForzado = "{Preguntar}"
                         ' _ConexionActual is still 0 here, so startup connects straight to slot 0
                         ' without showing the connection selector. An empty given user becomes
                         ' "{Preguntar}", so the user assigned to this machine's workstation is
                         ' looked up.
-                        If Not ConectarSistema(dk, _cadenaConexion, ConexionActual) Then
+                        If Not ConectarSistema(usuarioForzado, puestoForzado, ConexionActual) Then
                             MsgBox("Error iniciando la conexión del sistema")
                             End
                         End If
