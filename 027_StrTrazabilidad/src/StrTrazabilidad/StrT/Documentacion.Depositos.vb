@@ -218,13 +218,13 @@ Partial Public Class Doc
                 End If
 
 
-                Dim dr As System.Data.DataTable = Sesion.Db.DataTable(sql)
-                If dr IsNot Nothing AndAlso dr.Rows.Count > 0 Then
+                Dim tabla As System.Data.DataTable = Sesion.Db.DataTable(sql)
+                If tabla IsNot Nothing AndAlso tabla.Rows.Count > 0 Then
 
-                    For Each dw As DataRow In dr.Rows
-                        Dim Id As String = dw(0).ToString
+                    For Each fila As DataRow In tabla.Rows
+                        Dim Id As String = fila(0).ToString
 
-                        Dim Fecha As Date = dw(1)
+                        Dim Fecha As Date = fila(1)
 
                         If EsSalida Then
                             Dim CodCentro As String = "", Tercero As String = ""
