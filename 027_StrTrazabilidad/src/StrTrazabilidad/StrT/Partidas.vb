@@ -477,18 +477,18 @@ Partial Public Class Doc
 
                                                             If Base <> 0 And TIPO_PRECIO = 1 OrElse Not BasePeso = 0 Then
                                                                 ORDEN = ORDEN + 1
-                                                                Dim CODI$ = NombreArticulo_L
+                                                                Dim DESCR$ = NombreArticulo_L
                                                                 If Cant > 0 Then
                                                                     ' The line description takes the age class
                                                                     ' Observacion, falling back to its Nombre.
                                                                     Dim NombreClase_L$ = StrT.Doc.MatV.Clasificacion.Edad.DimeValorCampo(TipoClasif, Cant, "Observacion")
                                                                     If NombreClase_L = "" Then NombreClase_L = StrT.Doc.MatV.Clasificacion.Edad.DimeValorCampo(TipoClasif, Cant, "Nombre")
-                                                                    If Not NombreClase_L = "" Then CODI &= " " & NombreClase_L
+                                                                    If Not NombreClase_L = "" Then DESCR &= " " & NombreClase_L
                                                                 End If
                                                                 ' This grouping always writes invoice lines,
                                                                 ' whatever TIPO_DOCUM is, priced at the batch
                                                                 ' purchase price of the group.
-                                                                Fra.NuevaLinea(EsClientes, FechaLin, TablaLin, TablaCab, RespCodDocuGanadero, ORDEN, TIPO_PRECIO, CentroFact, Base, BasePeso, ART, CODI, OBSERV, PC, _ST.Core.Empresa.Moneda, 0, 0, 0, 0, "", 0, 0, 0, "", Nothing, Nothing, False, "", "", "", False, "", "", "", "")
+                                                                Fra.NuevaLinea(EsClientes, FechaLin, TablaLin, TablaCab, RespCodDocuGanadero, ORDEN, TIPO_PRECIO, CentroFact, Base, BasePeso, ART, DESCR, OBSERV, PC, _ST.Core.Empresa.Moneda, 0, 0, 0, 0, "", 0, 0, 0, "", Nothing, Nothing, False, "", "", "", False, "", "", "", "")
                                                             End If
 
                                                         Next
