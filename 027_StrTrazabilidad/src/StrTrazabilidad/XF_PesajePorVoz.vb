@@ -340,7 +340,7 @@ Friend Class XF_PesajePorVoz
                 If _CoefF <> 0 Then B.Font = New Font(B.Font.FontFamily, B.Font.Size * _CoefF)
                 ' CheckTipo_Click looks up the names BTipo_0 to BTipo_(_NTipos-1).
                 B.Name = "BTipo_" & i.ToString
-                B.Text = Tipo & Chr(13) & Chr(10) & dr(1).ToString
+                B.Text = Tipo & vbCrLf & dr(1).ToString
                 ' The type code is kept in Tag, since the caption also carries the description.
                 B.Tag = Tipo
                 AddHandler B.Click, AddressOf CheckTipo_Click
