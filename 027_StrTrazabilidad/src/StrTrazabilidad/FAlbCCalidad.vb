@@ -69,7 +69,7 @@ Public Class FAlbCCalidad
     ''' KeyPreview is set on the form, so F10 and F11 reach this handler even when a child control
     ''' has focus. F1 is caught and does nothing.
     ''' </summary>
-    Private Sub FRecCalidad_KeyDown(eventSender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FAlbCCalidad_KeyDown(eventSender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F1
@@ -93,7 +93,7 @@ Public Class FAlbCCalidad
     ''' load/save mapping and BTodoOk depend on that order. RellenaDatos must run after the items
     ''' are added, because it selects by index.
     ''' </summary>
-    Private Sub FRecCalidad_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
+    Private Sub FAlbCCalidad_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
         Try
 
             ' Any non-zero parameter value enables the input box on double-click for the pH and
