@@ -15,7 +15,7 @@ Public Class FAgruparEnCajas
     Private _panelEtiquetado As CalriRia.__Core.__Utilidades.__Etiquetado.__PanelEtiquetado
     Private EtiGrAgruparArtic As Boolean
 
-    Private Sub BBorrar_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles BBorrarLista.Click
+    Private Sub BBorrarLista_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles BBorrarLista.Click
         BorrarLista()
     End Sub
 
@@ -221,7 +221,7 @@ Public Class FAgruparEnCajas
     ''' KeyPreview is set, so the function keys reach the form whichever control has focus. F5 calls
     ''' the close handler directly, even while the button is disabled.
     ''' </summary>
-    Private Sub FAgrupacion_KeyDown(eventSender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub FAgruparEnCajas_KeyDown(eventSender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             Select Case e.KeyCode
                 Case System.Windows.Forms.Keys.F1
@@ -236,7 +236,7 @@ Public Class FAgruparEnCajas
                 Case System.Windows.Forms.Keys.F5
                     BCerrarAgrupacion_Click(Nothing, Nothing)
                 Case System.Windows.Forms.Keys.F6
-                    BBorrar_Click(Nothing, Nothing)
+                    BBorrarLista_Click(Nothing, Nothing)
                 Case System.Windows.Forms.Keys.F11
                     TSB_Cerrar_Click(Nothing, Nothing)
             End Select
@@ -247,7 +247,7 @@ Public Class FAgruparEnCajas
 
     End Sub
 
-    Private Sub FAgrupacion_Load(eventSender As System.Object, eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub FAgruparEnCajas_Load(eventSender As System.Object, eventArgs As System.EventArgs) Handles MyBase.Load
         Try
 
             ColocarEventosSeleccionarF12(TArticuloAgrupacion)
@@ -348,7 +348,7 @@ Public Class FAgruparEnCajas
                     Dim R_PaisCrianza As String
                     Dim R_NrsMat As String
                     Dim BEstado As String
-                    Dim j As Date
+                    Dim FechaAnterior As Date
                     Dim Fecha As Date
                     Dim Familia As String
 
@@ -418,14 +418,14 @@ Public Class FAgruparEnCajas
                             If IsDate(LValores(10)) Then Fecha = CDate(LValores(10))
 
                             If IsDate(LFecha.Text) Then
-                                j = CDate(LFecha.Text)
+                                FechaAnterior = CDate(LFecha.Text)
                             Else
-                                j = _ST.Core.Fecha
+                                FechaAnterior = _ST.Core.Fecha
                             End If
                             ' LFecha keeps the earliest piece date, starting from the current date
                             ' when empty. For example, pieces from two days ago and then one day
                             ' ago leave the earlier one. Future dates never replace it.
-                            If Fecha < j And Fecha.Year > 1900 Then _
+                            If Fecha < FechaAnterior And Fecha.Year > 1900 Then _
                                 LFecha.Text = Format(Fecha, "d")
 
 
@@ -745,9 +745,9 @@ Public Class FAgruparEnCajas
     End Sub
 
     Private Sub BArticuloAgrupacion_Click(sender As Object, e As EventArgs) Handles BArticuloAgrupacion.Click
-        Dim Sql As String = ""
-        StrT.Datos.Articulos.Seleccionar(TArticuloAgrupacion, False, "", Sql, False, "COD_ARTICULO,NOMBRE", "COD_ARTICULO,NOMBRE", "COD_ARTICULO", False)
-        LArticuloAgrupacion.Text = Sql
+        Dim Nombre As String = ""
+        StrT.Datos.Articulos.Seleccionar(TArticuloAgrupacion, False, "", Nombre, False, "COD_ARTICULO,NOMBRE", "COD_ARTICULO,NOMBRE", "COD_ARTICULO", False)
+        LArticuloAgrupacion.Text = Nombre
 
     End Sub
 End Class
