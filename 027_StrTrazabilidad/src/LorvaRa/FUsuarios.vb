@@ -5,11 +5,11 @@ Namespace LorvaRa
 Public Class FUsuarios
 
 
-    Private Sub MenuListaCerrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CerrarMenuItem.Click, TSB_Cerrar.Click
+    Private Sub TSB_Cerrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CerrarMenuItem.Click, TSB_Cerrar.Click
         Me.Close()
     End Sub
 
-    Private Sub BLista_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RehacerListaMenuItem.Click, TSB_Lista.Click
+    Private Sub TSB_Lista_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RehacerListaMenuItem.Click, TSB_Lista.Click
         RellenaLv()
     End Sub
 
@@ -121,7 +121,7 @@ Public Class FUsuarios
         End Try
     End Function
 
-    Private Sub BBorrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Borrar.Click, BorrarToolStripMenuItem.Click
+    Private Sub TSB_Borrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Borrar.Click, BorrarToolStripMenuItem.Click
         Try
             Dim Clave1 As String = "", Clave2 As String = "", Tabla As String = ""
             Dim Campo1 As String = "", Campo2 As String = ""
@@ -255,7 +255,7 @@ Public Class FUsuarios
         End Try
     End Function
 
-    Private Sub BEditar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Editar.Click, EditarToolStripMenuItem.Click
+    Private Sub TSB_Editar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Editar.Click, EditarToolStripMenuItem.Click
         Try
             Dim Clave1 As String = "", Clave2 As String = "", Tabla As String = ""
             Dim Campo1 As String = "", Campo2 As String = ""
@@ -280,8 +280,8 @@ Public Class FUsuarios
                 If Campo2 <> "" Then w += " AND " & Campo2 & "='" & Clave2.Replace("'", "''") & "'"
                 ' The editor title and key are the table name without the prefix. For example,
                 ' "S_PuntosRed" becomes "PuntosRed".
-                Dim tt = Tabla.Replace("S_", "")
-                _Sesion.StrConf.EditarRegistro(tt, tt, Campos2, Tabla, w)
+                Dim Nombre = Tabla.Replace("S_", "")
+                _Sesion.StrConf.EditarRegistro(Nombre, Nombre, Campos2, Tabla, w)
                 RellenaLv()
             End If
         Catch ex As Exception
@@ -289,7 +289,7 @@ Public Class FUsuarios
         End Try
     End Sub
 
-    Private Sub BNuevo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Nuevo.Click, NuevoToolStripMenuItem.Click
+    Private Sub TSB_Nuevo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Nuevo.Click, NuevoToolStripMenuItem.Click
         Try
             Dim Clave1 As String = "", Clave2 As String = "", Tabla As String = ""
             Dim Campo1 As String = "", Campo2 As String = ""
@@ -316,7 +316,7 @@ Public Class FUsuarios
         End Try
     End Sub
 
-    Private Sub BCopiar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Copiar.Click, CopiarListaMenuItem.Click
+    Private Sub TSB_Copiar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Copiar.Click, CopiarListaMenuItem.Click
         Try
             Select Case Me.TabC.SelectedIndex
                 Case 0
@@ -360,7 +360,7 @@ Public Class FUsuarios
     ''' The grid managers must exist before RellenaLv runs, because every list, copy, print and key
     ''' lookup uses them.
     ''' </summary>
-    Private Sub FUsuario_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FUsuarios_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             Me._StrGridUsuarios = New DorraLor.XtraGridManager(Me.GridListaUsuarios, _ST.Core.dbComunes, "StrT_Usuarios", "", "")
             Me._StrGridPerfiles = New DorraLor.XtraGridManager(Me.GridListaPerfiles, _ST.Core.dbComunes, "StrT_Perfiles", "", "")
@@ -381,7 +381,7 @@ Public Class FUsuarios
         End Try
     End Sub
 
-    Private Sub BImprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Imprimir.Click, ImprimirListaMenuItem.Click
+    Private Sub TSB_Imprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Imprimir.Click, ImprimirListaMenuItem.Click
         Select Case Me.TabC.SelectedIndex
             Case 0
                 Me._StrGridUsuarios.Imprimir(True, "USUARIOS")
@@ -396,7 +396,7 @@ Public Class FUsuarios
         End Select
     End Sub
 
-    Private Sub BPassword_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Password.Click
+    Private Sub TSB_Password_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Password.Click
         Dim hayErr As Boolean = True
         Try
             Dim Clave1 As String = "", Clave2 As String = "", Tabla As String = ""
