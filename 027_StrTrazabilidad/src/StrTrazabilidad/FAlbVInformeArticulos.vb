@@ -54,12 +54,12 @@ Public Class FAlbVInformeArticulos
             Columnas(1).Formato = Gl_FormatoEur
             _Sesion.Db.LV_Rellenar(LV, SQL, Nothing, Columnas, True, 0, True, False)
             For Each LVI As ListViewItem In LV.Items
-                Dim Ud As Double = LVI.SubItems(5).Text.A_Double
+                Dim Importe As Double = LVI.SubItems(5).Text.A_Double
                 Dim Kg As Double = LVI.SubItems(3).Text.A_Double
                 If Kg = 0 Then
                     LVI.SubItems(4).Text = ""
                 Else
-                    LVI.SubItems(4).Text = Format(Ud / Kg, Gl_FormatoEur)
+                    LVI.SubItems(4).Text = Format(Importe / Kg, Gl_FormatoEur)
                 End If
             Next
 
