@@ -23,15 +23,15 @@ Public Class FAlbVEti
             Select Case e.KeyCode
 
                 Case Keys.F1 'Código de pedido
-                    Dim _CodigoPedido As String = ""
+                    Dim CodigoPedido As String = ""
 
-                    If _ST.Core.Empresa.Docs.AlbV.PreguntarCodPedido(_CodigoPedido, "") Then
+                    If _ST.Core.Empresa.Docs.AlbV.PreguntarCodPedido(CodigoPedido, "") Then
 
                         'Pasar a la cesta de la etiqueta
-                        If _CodigoPedido <> "" Then
+                        If CodigoPedido <> "" Then
                             ' Setting the text raises TCodPedido_TextChanged, which completes the
                             ' order. An empty answer leaves the previous order code in place.
-                            TCodPedido.Text = _CodigoPedido
+                            TCodPedido.Text = CodigoPedido
 
                         End If
                     End If
