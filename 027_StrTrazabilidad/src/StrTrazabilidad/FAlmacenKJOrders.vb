@@ -110,7 +110,7 @@ Public Class FAlmacenKJOrders
             Dim Kg As Double = CDbl(LI.SubItems(5).Text)
             Dim Ud As Double = CDbl(LI.SubItems(4).Text)
 
-            Dim HASErrorError As Boolean = False  'para que cuando provoca un error NO borra la línea
+            Dim HayError As Boolean = False  'para que cuando provoca un error NO borra la línea
 
             Dim PonerNumOrden As Boolean = Extensiones.A_Integer(_ST.Core.ParametroConfiguracion("KJ_MantenerNumOrden")) <> 0
             Dim PonerNumOrdenL As Boolean = Extensiones.A_Integer(_ST.Core.ParametroConfiguracion("KJ_MantenerNumOrdenL")) <> 0
@@ -142,13 +142,13 @@ Public Class FAlmacenKJOrders
                             NumOrden) = True Then
                         If NumOrdenForzado = 0 AndAlso PonerNumOrden = True Then NumOrdenForzado = NumOrden
                     Else
-                        HASErrorError = True
+                        HayError = True
                         MsgBox("Error enviando línea :" & LI.SubItems(2).Text)
                     End If
                 Next
                 ' The line leaves the list only if every request went through. After a partial
                 ' failure it stays, and sending it again repeats all its requests.
-                If HASErrorError = False Then
+                If HayError = False Then
                     LI.Remove()
 
                     'Actualizo el momento de la orden de trabajo
@@ -351,13 +351,13 @@ Public Class FAlmacenKJOrders
 
                 Dim Peso As Double = UdsTotales * _Sesion.Db.A_Double(FL("PESO_MEDIO"))
                 Dim PUtil As Double = _Sesion.Db.A_Double(FL("UTIL_LIMPIEZA"))
-                Dim NumCajas As Double
+                Dim PesoMateriaPrima As Double
                 ' With UTIL_LIMPIEZA at zero the weight is used unchanged, e.g. 40 units at
                 ' PESO_MEDIO 0.5 give 20 kg, and 0.8 would make it 25.
                 If PUtil = 0 Then 'POR SI EL USUARIO NO HA METIDO NADA O NO LO TIENE PARAMETRIZADO
-                    NumCajas = Peso
+                    PesoMateriaPrima = Peso
                 Else
-                    NumCajas = Peso / PUtil
+                    PesoMateriaPrima = Peso / PUtil
                 End If
 
                 If FL("TIPO_MP").ToString = "" Then
@@ -394,14 +394,14 @@ Public Class FAlmacenKJOrders
 
                         ' Rounded to whole units of the raw material, e.g. 25 / 15 = 1.67 gives 2,
                         ' and any positive amount that rounds to 0 is raised to 1.
-                        Uds = Extensiones.A_Integer(Format(NumCajas / PesoMedio, "0"))
-                        If Uds = 0 And NumCajas > 0 Then Uds = 1
+                        Uds = Extensiones.A_Integer(Format(PesoMateriaPrima / PesoMedio, "0"))
+                        If Uds = 0 And PesoMateriaPrima > 0 Then Uds = 1
 
                         LI.SubItems.Add(Format(Uds, "")) 'UDS
                         LI.SubItems.Add("0") 'kg
                     Else
                         LI.SubItems.Add("0") 'UDS
-                        LI.SubItems.Add(Format(NumCajas, "")) 'kg
+                        LI.SubItems.Add(Format(PesoMateriaPrima, "")) 'kg
                     End If
 
                     LI.SubItems.Add("1") 'Nº solicitudes
