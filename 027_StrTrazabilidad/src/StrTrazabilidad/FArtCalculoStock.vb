@@ -144,17 +144,17 @@ Public Class FArtCalculoStock
             S = S & " FROM ARTICULOS A"
             S = S & " WHERE A.CH_PRODUCTO_TERMINADO=1"
 
-            Dim STActivo As String
+            Dim SArticulo As String
             Dim SFamilia As String
 
-            STActivo = SL.__DB.__SQL.__ReemplazarComodines(TArticulo.Text, "%", "_")
+            SArticulo = SL.__DB.__SQL.__ReemplazarComodines(TArticulo.Text, "%", "_")
             SFamilia = SL.__DB.__SQL.__ReemplazarComodines(TFamilia.Text, "%", "_")
             Dim ComodinesIntegroEnElDato As Boolean
             ' The filter is treated as a pattern only when the converted text contains % or _.
-            If InStr(STActivo, "%") > 0 Or InStr(STActivo, "_") > 0 Then
+            If InStr(SArticulo, "%") > 0 Or InStr(SArticulo, "_") > 0 Then
                 ComodinesIntegroEnElDato = True
             End If
-            S = S & _Sesion.Db.SQL.DimeFiltroSucesivo("A", "COD_ARTICULO", STActivo, ComodinesIntegroEnElDato, False, ";")
+            S = S & _Sesion.Db.SQL.DimeFiltroSucesivo("A", "COD_ARTICULO", SArticulo, ComodinesIntegroEnElDato, False, ";")
             ' Reset so that a wildcard in the article filter does not carry over to the family
             ' filter.
             ComodinesIntegroEnElDato = False
@@ -266,7 +266,7 @@ Public Class FArtCalculoStock
             For Each I As ListViewItem In LV.Items
                 Dim Media As Double
                 Media = 0
-                Dim NoVaciosISinoDescartadosCount As Integer = 0
+                Dim PeriodosSinVentas As Integer = 0
                 Dim NSumados As Integer
                 NSumados = 0
                 If GrP1.Visible Then
@@ -275,34 +275,34 @@ Public Class FArtCalculoStock
                     Dato = I.SubItems.Item(3).Text.A_Double()
                     ' A zero or unreadable quantity counts as a period without sales and turns the
                     ' whole row red, whether or not the row is later removed.
-                    If Dato = 0 Then NoVaciosISinoDescartadosCount = NoVaciosISinoDescartadosCount + 1 : I.ForeColor = Color.Red
+                    If Dato = 0 Then PeriodosSinVentas = PeriodosSinVentas + 1 : I.ForeColor = Color.Red
                     Media = Media + Dato
                 End If
                 If GrP2.Visible Then
                     NSumados = NSumados + 1
                     Dim Dato As Double
                     Dato = I.SubItems.Item(4).Text.A_Double()
-                    If Dato = 0 Then NoVaciosISinoDescartadosCount = NoVaciosISinoDescartadosCount + 1 : I.ForeColor = Color.Red
+                    If Dato = 0 Then PeriodosSinVentas = PeriodosSinVentas + 1 : I.ForeColor = Color.Red
                     Media = Media + Dato
                 End If
                 If GrP3.Visible Then
                     NSumados = NSumados + 1
                     Dim Dato As Double
                     Dato = I.SubItems.Item(5).Text.A_Double()
-                    If Dato = 0 Then NoVaciosISinoDescartadosCount = NoVaciosISinoDescartadosCount + 1 : I.ForeColor = Color.Red
+                    If Dato = 0 Then PeriodosSinVentas = PeriodosSinVentas + 1 : I.ForeColor = Color.Red
                     Media = Media + Dato
                 End If
                 If GrP4.Visible Then
                     NSumados = NSumados + 1
                     Dim Dato As Double
                     Dato = I.SubItems.Item(6).Text.A_Double()
-                    If Dato = 0 Then NoVaciosISinoDescartadosCount = NoVaciosISinoDescartadosCount + 1 : I.ForeColor = Color.Red
+                    If Dato = 0 Then PeriodosSinVentas = PeriodosSinVentas + 1 : I.ForeColor = Color.Red
                     Media = Media + Dato
                 End If
                 ' A row is dropped when the number of periods with zero sales reaches the value
                 ' chosen in CoIgnorar. For example, with CoIgnorar at "3" and four periods, three
                 ' zero periods remove the row and two keep it, still painted red.
-                If Not CInt(CoIgnorar.Text) > NoVaciosISinoDescartadosCount Then
+                If Not CInt(CoIgnorar.Text) > PeriodosSinVentas Then
                     LV.Items.Remove(I)
                 Else
                     Media = Media / NSumados
