@@ -2,7 +2,7 @@ Imports StrExtensiones.Extensiones
 Namespace StrTrazabilidad
 Public Class FAlbVArticulosPedidos
     Dim _UltimaSql As String
-    Dim pEv As SW.Form.__Eventos
+    Dim _Eventos As SW.Form.__Eventos
 
     ''' <summary>
     ''' KeyPreview is on, so F5 reaches the form from any control. Errors here are swallowed;
@@ -20,7 +20,7 @@ Public Class FAlbVArticulosPedidos
     End Sub
     Private Sub FAlbVArticulosPedidos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            pEv = New SW.Form.__Eventos
+            _Eventos = New SW.Form.__Eventos
 
             SW.Form.__Eventos.ColocarEventosSeleccionarF12(TFechaPedidoDesde)
             SW.Form.__Eventos.ColocarEventosSeleccionarF12(TFechaPedidoHasta)
@@ -44,7 +44,7 @@ Public Class FAlbVArticulosPedidos
             SW.Form.__Eventos.ColocarEventosSeleccionarF12(TPreparacionPrevIni)
             SW.Form.__Eventos.ColocarEventosSeleccionarF12(TPreparacionPrevFin)
 
-            pEv.Enter_SelectAll(Me)
+            _Eventos.Enter_SelectAll(Me)
 
             ' Both ends default to today, so the first list covers today's deliveries.
             TFechaEntregaDesde.Text = Format(_ST.Core.Fecha, "d")
@@ -288,21 +288,21 @@ Public Class FAlbVArticulosPedidos
                 txt += " AND (L.ID_PT IS NULL OR (L.UD_REAL=0 AND L.KG_REAL=0)) AND C.FECHA_CIERRE IS NULL "
             End If
 
-            Dim s2 = ""
-            Dim s5 = ""
+            Dim Raya = ""
+            Dim Titulos = ""
             If ChCliente.Checked Then
-                s2 = "————————————————————————————————————— —————————— —————————————————————————————————————— ——————— ———————"
-                s5 = "ARTICULOS                             FECHA ENT. CODIGO  CLIENTE                            UDS    PESO"
+                Raya = "————————————————————————————————————— —————————— —————————————————————————————————————— ——————— ———————"
+                Titulos = "ARTICULOS                             FECHA ENT. CODIGO  CLIENTE                            UDS    PESO"
                 ' With observations on their own line, the Observ. column is left out of the
                 ' heading.
                 If ChObs.Checked Then
                 Else
-                    s2 += " ——————————"
-                    s5 += "  Observ."
+                    Raya += " ——————————"
+                    Titulos += "  Observ."
                 End If
-                L1.Items.Add(s2)
-                L1.Items.Add(s5)
-                L1.Items.Add(s2)
+                L1.Items.Add(Raya)
+                L1.Items.Add(Titulos)
+                L1.Items.Add(Raya)
             Else
                 L1.Items.Add("————————————————————————————————————————————————————————— ————————— ————————————— ———————————")
                 L1.Items.Add("ARTICULOS                                                  NºPed.            UDS        PESO")
@@ -409,8 +409,7 @@ Public Class FAlbVArticulosPedidos
 
                         L1.Items.Add(s)
                         If ChObs.Checked And cObs <> "" Then
-                            Dim cDesc = "       Obs.(" + cObs + ")"
-                            L1.Items.Add(cDesc)
+                            L1.Items.Add("       Obs.(" + cObs + ")")
                         End If
                     End If
                 Next
