@@ -180,9 +180,8 @@ Public Class FDepoConceptos
                 Dim SQL As String = "SELECT COD_DEPO,CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG,PRECIO_PALET,PORC_VALOR,DIVISA,OBSERVACION,FACTURADO_HASTA,CodIva,USUARIO,FECHA_CREA FROM TB_DEPO_CONC WHERE COD_DEPO='" & Replace(z_Documento, "'", "''") & "' AND CODIGO='" & Replace(lin, "'", "''") & "'"
                 Dim f As FEdRegistro
                 f = New FEdRegistro
-                Dim FE As FEdRegistro = f
                 ' The list is not reloaded after this call.
-                FE.EditarRegistro(_Sesion.Db, SQL, "Edición de registro")
+                f.EditarRegistro(_Sesion.Db, SQL, "Edición de registro")
             End If
         Catch ex As Exception
             MostrarError(ex)
@@ -195,8 +194,7 @@ Public Class FDepoConceptos
             Dim SQL As String = "SELECT COD_DEPO,CODIGO,CONCEPTO,PERIOCIDAD,PRECIO_KG,PRECIO_PALET,PORC_VALOR,DIVISA,CodIva,OBSERVACION,USUARIO,FECHA_CREA FROM TB_DEPO_CONC"
             Dim f As FEdRegistro
             f = New FEdRegistro
-            Dim FE As FEdRegistro = f
-            FE.NuevoRegistro(_Sesion.Db, SQL, "Nuevo registro")
+            f.NuevoRegistro(_Sesion.Db, SQL, "Nuevo registro")
         Catch ex As Exception
             MostrarError(ex)
         End Try
