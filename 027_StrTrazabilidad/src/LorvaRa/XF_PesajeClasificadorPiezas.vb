@@ -160,16 +160,16 @@ Class XF_PesajeClasificadorPiezas
         _Parte = Parte
         _FPesaje = FPesaje
     End Sub
-    Dim cm As Integer
+    Dim _ContadorId As Integer
 
     ''' <summary>
     ''' Cycles through "1" to "100": the first call returns "1", and the call after "100" returns
     ''' "1" again.
     ''' </summary>
     Private Function DimeId() As String
-        cm = cm + 1
-        If cm > 100 Then cm = 1
-        Return cm.ToString
+        _ContadorId = _ContadorId + 1
+        If _ContadorId > 100 Then _ContadorId = 1
+        Return _ContadorId.ToString
     End Function
 
     ''' <summary>
