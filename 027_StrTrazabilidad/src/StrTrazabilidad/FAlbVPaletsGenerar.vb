@@ -414,14 +414,14 @@ Public Class FAlbVPaletsGenerar
                 'Primero busco el producto con más huecos pendientes de asignar
 
                 Dim POrdenPrioridad As Integer = -1
-                Dim HuecosPriotidad As Integer = 0
+                Dim HuecosPrioridad As Integer = 0
                 For i As Integer = 0 To Productos.GetUpperBound(0)
                     If Productos(i).Envase = Envase Then
                         'Veo cual producto tiene más huecos necesarios pendientes
                         Dim HuecosNecesarios As Integer = Productos(i).UdsPalet - Productos(i).UdsPaletAsignadas
-                        If HuecosNecesarios > HuecosPriotidad Then
+                        If HuecosNecesarios > HuecosPrioridad Then
                             POrdenPrioridad = i
-                            HuecosPriotidad = HuecosNecesarios
+                            HuecosPrioridad = HuecosNecesarios
                         End If
                     End If
                 Next
