@@ -80,13 +80,13 @@ Public Class FPocketPc
     Private Function DimeDT_Servidor(WS As WS_StrDatos, SSQL As String) As DataTable
         Try
             Dim Resultado As DataTable
-            Dim ListarWS As Boolean
+            Dim LiberarWS As Boolean
             If WS Is Nothing Then
                 WS = New WS_StrDatos
-                ListarWS = True
+                LiberarWS = True
             End If
             Resultado = WS.STRDB_DimeDT(SSQL, 2, _CadenaConexionComunet)
-            If ListarWS Then
+            If LiberarWS Then
                 WS.Dispose()
             End If
             Return Resultado
@@ -99,13 +99,13 @@ Public Class FPocketPc
     Private Function DimeDatoServidor(WS As WS_StrDatos, SSQL As String) As String
         Try
             Dim Resultado As String
-            Dim ListarWS As Boolean
+            Dim LiberarWS As Boolean
             If WS Is Nothing Then
                 WS = New WS_StrDatos
-                ListarWS = True
+                LiberarWS = True
             End If
             Resultado = WS.STRDB_DimeRegistros(SSQL, 2, _CadenaConexionComunet)
-            If ListarWS Then
+            If LiberarWS Then
                 WS.Dispose()
             End If
             Return Resultado
@@ -117,13 +117,13 @@ Public Class FPocketPc
     Private Function EjecutarSqlServidor(WS As WS_StrDatos, SSQL As String, ByRef FLog As SW.FListaMensajes, Optional ByRef HayLog As Boolean = False) As Integer
         Try
             Dim Resultado As String
-            Dim ListarWS As Boolean
+            Dim LiberarWS As Boolean
             If WS Is Nothing Then
                 WS = New WS_StrDatos
-                ListarWS = True
+                LiberarWS = True
             End If
             Resultado = WS.STRDB_EjecutarSql(SSQL, 2, _CadenaConexionComunet, "", "", "", "")
-            If ListarWS Then
+            If LiberarWS Then
                 WS.Dispose()
             End If
             If IsNumeric(Resultado) Then
@@ -336,12 +336,12 @@ Public Class FPocketPc
                                 & "," & _Sesion.Db.SQL.PonComillas(DR.Item(2).ToString)
                         Case "PocketTArticulos", "PocketTClientes"
                             Dim Campos() As String = CamposDestino.Split(",")
-                            Dim Pos8 As Integer = Campos.GetUpperBound(0)
-                            For K As Integer = 0 To Pos8 - 1
+                            Dim PosUltimo As Integer = Campos.GetUpperBound(0)
+                            For K As Integer = 0 To PosUltimo - 1
                                 If K > 0 Then SCamposPocket &= ","
                                 SCamposPocket &= _Sesion.Db.SQL.PonComillas(DR.Item(Campos(K)).ToString)
                             Next
-                            Dim TipoPrecio As String = Format(_Sesion.Db.A_Integer(DR.Item(Campos(Pos8))), "")
+                            Dim TipoPrecio As String = Format(_Sesion.Db.A_Integer(DR.Item(Campos(PosUltimo))), "")
                             SCamposPocket &= "," & TipoPrecio
                         Case "PocketTTarifasLin"
                             SCamposPocket = _Sesion.Db.SQL.PonComillas(DR.Item(0).ToString) _
@@ -477,7 +477,7 @@ Public Class FPocketPc
         End If
     End Sub
 
-    Private Sub BTarifas_Click(sender As Object, e As EventArgs) Handles BTarifasLista.Click
+    Private Sub BTarifasLista_Click(sender As Object, e As EventArgs) Handles BTarifasLista.Click
         Try
             Dim SSQL As String = "SELECT * FROM PocketTTarifas WHERE EMPRESA='" & TEmpresa.Text.Replace("'", "''") & "' ORDER BY CODIGO"
             Call MostrarDatosServidor(SSQL)
@@ -779,7 +779,7 @@ Public Class FPocketPc
         _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(TTipoCliente, True, "C", Nothing)
     End Sub
 
-    Private Sub BTarifas_Click_1(sender As Object, e As EventArgs) Handles BTarifas.Click
+    Private Sub BTarifas_Click(sender As Object, e As EventArgs) Handles BTarifas.Click
         StrTrazabilidad.StrT.Datos.Tarifas.Seleccionar(TTarifas, True, "", "Seleccione tarifa", "V")
     End Sub
 
