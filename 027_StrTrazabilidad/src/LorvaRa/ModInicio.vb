@@ -544,23 +544,22 @@ Module ModInicio
                                     Dim Tabla = _Sesion.Db.DataTable(Sql, Nothing, "Table", False)
                                     If Tabla IsNot Nothing Then
                                         Dim Lista As New SW.FListaMensajes
-                                        Dim nn = 0
-                                        Dim ww = 0
+                                        Dim Exportados = 0
+                                        Dim Fallidos = 0
                                         For Each Rw As DataRow In Tabla.Rows
                                             Dim CodPedV = Rw(0).ToString
-                                            ' nn counts exported orders and ww counts failed ones.
                                             ' Per-order messages are collected in Lista for the
                                             ' log and mail.
-                                            If StrTrazabilidad.StrT.Doc.PedV.ExportarSgiRoss(CodPedV, Lista) Then nn += 1 Else ww += 1
+                                            If StrTrazabilidad.StrT.Doc.PedV.ExportarSgiRoss(CodPedV, Lista) Then Exportados += 1 Else Fallidos += 1
                                         Next
                                         ' With no matching orders, neither the log nor the mail is
                                         ' produced.
-                                        If nn > 0 Or ww > 0 Then
+                                        If Exportados > 0 Or Fallidos > 0 Then
                                             ' The log path comes from the PedVArchivoLogSGI
                                             ' configuration parameter.
                                             Dim ArchEnvio = _ST.Core.ParametroConfiguracion("PedVArchivoLogSGI")
                                             Lista.Grabar(ArchEnvio, 0)
-                                            StrTrazabilidad.StrT.Utilidades.EnviarEmail("Pedidos a SGI/ROSS:", "SgiPedVMailPara", nn, ww, Lista, False)
+                                            StrTrazabilidad.StrT.Utilidades.EnviarEmail("Pedidos a SGI/ROSS:", "SgiPedVMailPara", Exportados, Fallidos, Lista, False)
                                         End If
                                     End If
                                     End
@@ -719,8 +718,7 @@ Module ModInicio
                                 Dim ImpMal As Integer
                                 For Each Arch1 In SL.Sistema.Archivo.ListaArchivos(NombreArchivoXml, False)
                                     If Arch1 = "" Then Continue For
-                                    Dim NombreXml As String = Arch1
-                                    If StrTrazabilidad.StrT.Doc.ImportarArchivoXml(NombreXml, "") Then ImpOk += 1 Else ImpMal += 1
+                                    If StrTrazabilidad.StrT.Doc.ImportarArchivoXml(Arch1, "") Then ImpOk += 1 Else ImpMal += 1
                                 Next
                                 End
                             End If
