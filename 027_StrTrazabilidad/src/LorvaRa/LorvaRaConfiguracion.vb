@@ -984,11 +984,11 @@ Public Class StrTrazabilidadConfiguracion
                         FF.ListaLogResumen.Items.Add("· Empresa " & Empresa)
 
                         ' Conexion
-                        Dim X2 As New NorsaNia.__Conexion(DB, cnx.Identificacion, cnx.DbComunes)
-                        If X2 IsNot Nothing Then
-                            X2.ComprobarEstructura()
+                        Dim ConexionEmpresa As New NorsaNia.__Conexion(DB, cnx.Identificacion, cnx.DbComunes)
+                        If ConexionEmpresa IsNot Nothing Then
+                            ConexionEmpresa.ComprobarEstructura()
 
-                            Dim Pcontrol As New NorsaNia.__PropiedadesControl(X2, "", "", "UT_PropiedadesControl", "CTR", "", "Nombre", _
+                            Dim Pcontrol As New NorsaNia.__PropiedadesControl(ConexionEmpresa, "", "", "UT_PropiedadesControl", "CTR", "", "Nombre", _
                                                                                "UsuarioCrea", "FechaCrea", "UsuarioAnulacion", "FechaAnulacion", _
                                                                                "UsuarioModifica", "FechaModifica", "Observaciones", "Propiedades de controles")
                             Pcontrol.ComprobarEstructura(FF.ListaLog)
@@ -1534,8 +1534,7 @@ Public Class StrTrazabilidadConfiguracion
                             If camp.Campo <> "" Then
                                 If i > 0 Then Sql &= ","
 
-                                Dim bb = camp.Campo.ToUpper()
-                                Select Case bb
+                                Select Case camp.Campo.ToUpper()
                                     Case "ID"
                                         Sql &= "E." & camp.Campo
                                     Case Else
@@ -1644,13 +1643,13 @@ Public Class StrTrazabilidadConfiguracion
                 Try
                     Dim Estado As String = ""
                     If _Sesion.UltimoEstado_Accion <> "" Then
-                        Dim bb As String
-                        bb = "Accion=" & _Sesion.UltimoEstado_Accion
-                        bb &= vbCrLf & "Fecha=" & Format(Now, "G")
+                        Dim TextoEstado As String
+                        TextoEstado = "Accion=" & _Sesion.UltimoEstado_Accion
+                        TextoEstado &= vbCrLf & "Fecha=" & Format(Now, "G")
 
-                        If _Sesion.UltimoEstado_Variables <> "" Then bb &= vbCrLf & _Sesion.UltimoEstado_Variables
-                        bb &= vbCrLf & "Form=" & SL.Datos.XML.A_TextoXML(DorraLor.__XtraForm.GuardarEstado(_Sesion.UltimoEstado_Form), True)
-                        Estado = _ST.Core.dbComunes.SQL.PonComillas(bb)
+                        If _Sesion.UltimoEstado_Variables <> "" Then TextoEstado &= vbCrLf & _Sesion.UltimoEstado_Variables
+                        TextoEstado &= vbCrLf & "Form=" & SL.Datos.XML.A_TextoXML(DorraLor.__XtraForm.GuardarEstado(_Sesion.UltimoEstado_Form), True)
+                        Estado = _ST.Core.dbComunes.SQL.PonComillas(TextoEstado)
                     Else
                         If UltimoEstado(_ST.Usuario) <> "" Then
                             Estado = "NULL"
@@ -1684,7 +1683,7 @@ Public Class StrTrazabilidadConfiguracion
                         Dim Reagrupacion As String = ""
 
                         Do
-                            Dim bs As Boolean = False
+                            Dim UltimaLinea As Boolean = False
                             Dim Linea As String
                             Dim p As Integer = InStr(Estado, vbCrLf)
 
@@ -1693,7 +1692,7 @@ Public Class StrTrazabilidadConfiguracion
                                 Estado = Estado.Substring(p + 1)
                             Else
                                 Linea = Estado
-                                bs = True
+                                UltimaLinea = True
                             End If
 
                             If Linea <> "" Then
@@ -1717,13 +1716,13 @@ Public Class StrTrazabilidadConfiguracion
 
                                     Case "Form"
                                         XMLForms = Linea & vbCrLf & Estado
-                                        bs = True
+                                        UltimaLinea = True
 
 
                                 End Select
 
                             End If
-                            If bs = True Then Exit Do
+                            If UltimaLinea = True Then Exit Do
                         Loop
                         If Accion <> "" Then
                             If DateDiff(DateInterval.Hour, Fecha, Now) < 8 Then
@@ -1850,9 +1849,7 @@ Public Class StrTrazabilidadConfiguracion
                     Dim Sql As String
                     Sql = "SELECT " & Campos & " FROM S_Usuarios "
                     Sql = Sql & " WHERE Usuario=" & _ST.Core.dbComunes.SQL.PonComillas(Usuario)
-                    Dim R As Object() = _ST.Core.dbComunes.DimeValorCampos(Sql)
-
-                    Return R
+                    Return _ST.Core.dbComunes.DimeValorCampos(Sql)
                 Catch ex As Exception
                     MostrarError(ex)
                     Return Nothing
