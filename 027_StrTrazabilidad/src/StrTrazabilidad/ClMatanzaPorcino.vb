@@ -70,8 +70,7 @@ Namespace StrTrazabilidad
                     MsgBox("No se ha definido el parámetro 'ArticulosMatanza'")
                     Return Nothing
                 End If
-                Dim MM() As String = S.Split(";"c)
-                Return MM
+                Return S.Split(";"c)
 
             Catch ex As Exception
                 Util.MostrarError(ex)
@@ -598,18 +597,17 @@ Namespace StrTrazabilidad
         ''' record is missing or the update fails.
         ''' </summary>
         Shared Function ActualizarPesos(ByVal Id As String, ByVal TablaMat As String) As Boolean
-            ' OrderBy holds the WHERE condition on the record Id.
-            Dim OrderBy As String = "ID=" + _Sesion.Db.SQL.PonComillas(Id)
+            Dim Condicion As String = "ID=" + _Sesion.Db.SQL.PonComillas(Id)
             Dim Sql As String
             Sql = "SELECT TARA,BRUTO FROM " + TablaMat +
-            " WHERE " + OrderBy
+            " WHERE " + Condicion
             Dim R As DataRow = _Sesion.Db.DimeDataRow(Sql)
             If R IsNot Nothing Then
                 Dim Tara As Double = _Sesion.Db.A_Double(R(0))
                 Dim Bruto As Double = _Sesion.Db.A_Double(R(1))
                 Dim NetoModif As Double = CalculaNetoModif(Tara, Bruto)
                 Sql = "UPDATE " + TablaMat + " SET NETO_MODIF=" + _Sesion.Db.SQL.A_Numero(NetoModif) +
-                " WHERE " + OrderBy
+                " WHERE " + Condicion
                 If _Sesion.Db.EjecutarSql(Sql) Then
                     Return True
                 End If
@@ -1087,17 +1085,17 @@ Namespace StrTrazabilidad
                                                                   Optional ByRef Divisa As String = "",
 Optional ByRef FechaCalculo As Date = Nothing) As Double
             Try
-                Dim OrderBy As String = ""
+                Dim Condicion As String = ""
                 Dim Sql As String = "SELECT FECHA,ARTICULO_REF,PRECIO_TESTIGO,DIVISA FROM TB_PRECIOS_TESTIGO "
 
-                If Articulo <> "" Then OrderBy = " ARTICULO_REF=" + _Sesion.Db.SQL.PonComillas(Articulo) + " "
+                If Articulo <> "" Then Condicion = " ARTICULO_REF=" + _Sesion.Db.SQL.PonComillas(Articulo) + " "
                 ' Only a FechaCalculo equal to FromOADate(0) leaves out the date filter.
                 If FechaCalculo <> System.DateTime.FromOADate(0) Then
-                    If OrderBy <> "" Then OrderBy += " AND "
-                    OrderBy += " FECHA<=" + _Sesion.Db.SQL.A_Fecha(FechaCalculo)
+                    If Condicion <> "" Then Condicion += " AND "
+                    Condicion += " FECHA<=" + _Sesion.Db.SQL.A_Fecha(FechaCalculo)
                 End If
 
-                If OrderBy <> "" Then Sql = Sql + " WHERE " + OrderBy + " "
+                If Condicion <> "" Then Sql = Sql + " WHERE " + Condicion + " "
 
                 Sql = Sql + "ORDER BY FECHA DESC"
                 Dim M() As Object = _Sesion.Db.DimeValorCampos(Sql)
@@ -1149,8 +1147,8 @@ Optional ByRef FechaCalculo As Date = Nothing) As Double
                 Dim RD As DataTable
                 Dim PDto As Double
                 Sql = "SELECT DIVISA,CAMBIO_PTS,CAMBIO_EUR,PORC_RETENCION,PORC_IVA,P_DTO FROM TB_CABLIQ WHERE COD_LIQ=" + _Sesion.Db.SQL.PonComillas(CodLiq)
-                Dim Divsa0 As String = ""
-                Dim Divsa1 As String = ""
+                Dim FormatoImportes As String = ""
+                Dim FormatoPrecios As String = ""
                 Dim M() As Object = _Sesion.Db.DimeValorCampos(Sql)
                 ' Without a header the lines are still recalculated, with rates and percentages at
                 ' 0.
@@ -1161,9 +1159,9 @@ Optional ByRef FechaCalculo As Date = Nothing) As Double
                     CambioPts = _Sesion.Db.A_Double(M(1))
                     CambioEur = _Sesion.Db.A_Double(M(2))
                     Dim CambioEUR000 As Double
-                    ' The value returned into Divsa0 is used below as the number format for every
-                    ' amount, so all rounding follows it.
-                    Dim CambioPTS000 = _ST.Core.Sistema.Monedas.DimeCambioPTS(Divisa, CambioEUR000, Divsa0, Divsa1)
+                    ' The format returned into FormatoImportes is used below for every amount, so
+                    ' all rounding follows it.
+                    Dim CambioPTS000 = _ST.Core.Sistema.Monedas.DimeCambioPTS(Divisa, CambioEUR000, FormatoImportes, FormatoPrecios)
                     ' Rates stored in the header win. A rate of 0 falls back to the current one
                     ' for the currency.
                     If CambioPts = 0 Then CambioPts = CambioPTS000
@@ -1199,7 +1197,7 @@ Optional ByRef FechaCalculo As Date = Nothing) As Double
                         End If
                         ' Each line is rounded before it is added, so the gross is the sum of the
                         ' rounded lines.
-                        Imp = Format(Imp, Divsa0).A_Double
+                        Imp = Format(Imp, FormatoImportes).A_Double
                         Sql = "UPDATE TB_LINLIQ SET"
                         Sql = Sql & " IMPORTE=" + _Sesion.Db.SQL.A_Numero(Imp)
                         Sql = Sql & ",PRECIO_PTS=" + _Sesion.Db.SQL.A_Numero(Precio * CambioPts)
@@ -1221,10 +1219,10 @@ Optional ByRef FechaCalculo As Date = Nothing) As Double
 
                 '****** GRABAR CABEZERA
                 N = 0
-                ImporteBruto = Format(ImpBruto, Divsa0).A_Double
+                ImporteBruto = Format(ImpBruto, FormatoImportes).A_Double
 
                 If PDto <> 0 Then
-                    Dto = Format(ImporteBruto * PDto / 100, Divsa0).A_Double
+                    Dto = Format(ImporteBruto * PDto / 100, FormatoImportes).A_Double
                 Else
                     Dto = 0
                 End If
@@ -1244,14 +1242,14 @@ Optional ByRef FechaCalculo As Date = Nothing) As Double
                 ' Example: a gross of 10000 with a 2% discount gives 200 and a base of 9800. VAT
                 ' at 10% is 980 and withholding at 2% is 196, so the pending amount is 9800 + 980
                 ' - 196 = 10584.
-                Retencion = Format(BaseImponible * PorcRetencion / 100, Divsa0)
-                CuotaIva = Format(BaseImponible * PorcCuotaIva / 100, Divsa0)
-                BasePTS = Format(BaseImponible * CambioPts, Divsa0)
-                BaseEUR = Format(BaseImponible * CambioEur, Divsa0)
-                RetPTS = Format(Retencion * CambioPts, Divsa0)
-                RetEUR = Format(Retencion * CambioEur, Divsa0)
-                IvaPTS = Format(CuotaIva * CambioPts, Divsa0)
-                IvaEUR = Format(CuotaIva * CambioEur, Divsa0)
+                Retencion = Format(BaseImponible * PorcRetencion / 100, FormatoImportes)
+                CuotaIva = Format(BaseImponible * PorcCuotaIva / 100, FormatoImportes)
+                BasePTS = Format(BaseImponible * CambioPts, FormatoImportes)
+                BaseEUR = Format(BaseImponible * CambioEur, FormatoImportes)
+                RetPTS = Format(Retencion * CambioPts, FormatoImportes)
+                RetEUR = Format(Retencion * CambioEur, FormatoImportes)
+                IvaPTS = Format(CuotaIva * CambioPts, FormatoImportes)
+                IvaEUR = Format(CuotaIva * CambioEur, FormatoImportes)
                 ' The pending amount uses the unconverted figures, in the settlement's own
                 ' currency.
                 PEND = BaseImponible + CuotaIva - Retencion
