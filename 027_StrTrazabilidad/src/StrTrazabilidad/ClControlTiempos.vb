@@ -80,14 +80,14 @@ Public Class ClControlTiempos
             Sql = "SELECT FechaInicio,FechaFin,Horas FROM " & _Sesion.Db.SQL.ColocarPrefijoTabla("TbControlTiempos") & " WHERE Id='" & Replace(Id, "'", "''") & "'"
             Dim ds = _Sesion.Db.DimeValorCampos(Sql)
             If Not ds Is Nothing Then
-                Dim Horas, Horas_ As Double, FlCorrecta As Boolean
+                Dim Horas, HorasGrabadas As Double, FlCorrecta As Boolean
                 ' Hours are only rewritten when the computed value differs from this stored one.
-                Horas_ = ds(2).ToString.A_Double
+                HorasGrabadas = ds(2).ToString.A_Double
                 If IsDate(ds(0)) Then
                     If IsDate(ds(1)) Then
                         FlCorrecta = True
                         Horas = Fecha.Diferencia_Horas(CDate(ds(0)), CDate(ds(1)))
-                        If Horas = Horas_ Then Return True
+                        If Horas = HorasGrabadas Then Return True
                         If _Sesion.Db.EjecutarSql("UPDATE " & _Sesion.Db.SQL.ColocarPrefijoTabla("TbControlTiempos") & " SET Horas=" & _Sesion.Db.SQL.A_Numero(Horas) & " WHERE Id='" & Replace(Id, "'", "''") & "'", False) <> 0 Then
                             Return True
                         Else
