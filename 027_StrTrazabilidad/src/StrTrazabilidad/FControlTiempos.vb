@@ -312,7 +312,7 @@ Public Class FControlTiempos
             Call SW.Util.MostrarError(ex, "")
         End Try
     End Sub
-    Private Sub ImprimirInformesPesrsonalizadosStrInformesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InformesPersonalizadosMenuItem.Click
+    Private Sub InformesPersonalizadosMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InformesPersonalizadosMenuItem.Click
         MsgBox("No disponible")
     End Sub
     'Resumen por grupos
