@@ -126,9 +126,9 @@ Public Class FControlTiemposRegistro
 
     Private Function GrabarRegistro() As Boolean
         Try
-            Dim Cual As String = Form.Control.Combo.CodigoSeleccionado(Me.CoOperacion)
+            Dim Operacion As String = Form.Control.Combo.CodigoSeleccionado(Me.CoOperacion)
             ' Exit Function returns False, so the Accept handler keeps the dialog open.
-            If Cual = "" Then
+            If Operacion = "" Then
                 Me.LInfo.Text = "Debe indicar la tarea"
                 Exit Function
             End If
@@ -164,7 +164,7 @@ Public Class FControlTiemposRegistro
                     Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "Operario", Operario, True)
                 End If
 
-                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "Operacion", Cual, True)
+                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "Operacion", Operacion, True)
                 Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "Observacion", Me.TObservaciones.Text, True)
                 Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "FechaInicio", _Sesion.Db.SQL.A_Fecha(CDate(Me.TDesde.Text), True), False)
                 ' The end time is optional; it is hidden for new entries, so it is usually blank
@@ -180,7 +180,7 @@ Public Class FControlTiemposRegistro
 
                 Sql += "Grupo=" & _Sesion.Db.SQL.PonComillas(Grupo)
                 Sql += ",Operario=" & _Sesion.Db.SQL.PonComillas(Operario)
-                Sql += ",Operacion=" & _Sesion.Db.SQL.PonComillas(Cual)
+                Sql += ",Operacion=" & _Sesion.Db.SQL.PonComillas(Operacion)
                 Sql += ",Observacion=" & _Sesion.Db.SQL.PonComillas(Me.TObservaciones.Text)
 
                 ' Blank dates are left out so the stored values stay as they are.
@@ -208,7 +208,7 @@ Public Class FControlTiemposRegistro
         End Try
     End Function
 
-    Private Sub CoTarea_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoOperacion.SelectedIndexChanged
+    Private Sub CoOperacion_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoOperacion.SelectedIndexChanged
         ' Clears the "Debe indicar la tarea" message once a task is chosen.
         Me.LInfo.Text = ""
     End Sub
