@@ -306,7 +306,7 @@ Class FDatosOrigen
         MoverControles(Me)
     End Sub
 
-    Private Sub BFechaMatanza_Click(sender As Object, e As EventArgs) Handles BFechaSacrificio.Click
+    Private Sub BFechaSacrificio_Click(sender As Object, e As EventArgs) Handles BFechaSacrificio.Click
         MostrarCalendario(TFechaSacrificio, "")
     End Sub
 
