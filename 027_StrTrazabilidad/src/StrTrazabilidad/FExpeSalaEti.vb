@@ -21,7 +21,7 @@ Public Class FExpeSalaEti
 
         Dim tablaPedidos As DataTable
         Dim i As Integer
-        Dim kk As Integer
+        Dim filasLeidas As Integer
         Dim sAux As String
         Dim fila As DataRow
         Dim f1 As Date
@@ -199,7 +199,7 @@ siguiente_paso2:
                 For Each fila In tablaPedidos.Rows
                     ' Lets queued key presses, including F1, reach the form while the loop runs.
                     Application.DoEvents()
-                    kk = kk + 1
+                    filasLeidas = filasLeidas + 1
                     Dim cod_pedido As String = fila("COD_PEDIDO").ToString
                     Dim codigoDia As String = fila("CODIGO_DIA").ToString
                     Dim numLinea As Integer = _Sesion.Db.A_Integer(fila("SIGES_NMLINEA"))
@@ -230,7 +230,7 @@ siguiente_paso2:
                     End If
 
                     ' Shows rows processed and the accumulated total, e.g. "12-30".
-                    Me.LInfo.Text = CStr(kk) & "-" & CStr(etiquetasNoImpresas)
+                    Me.LInfo.Text = CStr(filasLeidas) & "-" & CStr(etiquetasNoImpresas)
                 Next
 
 
@@ -260,7 +260,7 @@ siguiente_paso4:
                         ' again.
                         i = 0
                         Dim n As Integer
-                        For n = 0 To kk - 1
+                        For n = 0 To filasLeidas - 1
                             fila = tablaPedidos.Rows(n)
                             i = i + _Sesion.Db.EjecutarSql("UPDATE " & _ST.Core.Empresa.Docs.TablaAlbVLin & " SET ETI_PREP=NULL WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(fila("COD_PEDIDO").ToString) & " AND SIGES_NMLINEA=" & CStr(_Sesion.Db.A_Integer(fila("SIGES_NMLINEA"))) & " AND ETI_PREP>" & _Sesion.Db.SQL.A_Fecha(dAhora, True), False)
                         Next
@@ -412,7 +412,7 @@ siguiente_paso4:
         End Try
     End Sub
 
-    Private Sub TCodigo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TCodPedido.KeyDown
+    Private Sub TCodPedido_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TCodPedido.KeyDown
         Try
             If e.KeyCode = System.Windows.Forms.Keys.Enter Then
                 ' A blank code does nothing and leaves the key unhandled.
