@@ -1215,7 +1215,7 @@ Public Class FMatanzaPorcinoPesaje
         SW.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
-    Private Sub TBruto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TPesoBruto.KeyPress
+    Private Sub TPesoBruto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TPesoBruto.KeyPress
         SW.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
