@@ -475,7 +475,7 @@ Public Class FMatanzaPorcinoPlanificacion
     End Function
 
     ' The row in view loads its links into BVinculos (disabled with no row).
-    Private Sub LV_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles GridView1.FocusedRowChanged
+    Private Sub GridView1_FocusedRowChanged(sender As System.Object, e As System.EventArgs) Handles GridView1.FocusedRowChanged
         Try
             Dim CodDoc As String = DimeCodActual()
             If CodDoc <> "" Then
@@ -526,7 +526,7 @@ Public Class FMatanzaPorcinoPlanificacion
     ''' <summary>
     ''' The report receives the same filter as the grid, with columns under alias C.
     ''' </summary>
-    Private Sub InformesStrInformesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InformesStrInformesMenuItem.Click
+    Private Sub InformesStrInformesMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InformesStrInformesMenuItem.Click
         _ST.Core.Herramientas.StrInformes.SeleccionarImprimirInforme("LMTPL", Me.DimeFiltro(0, "C"), Nothing)
     End Sub
 
