@@ -61,11 +61,11 @@ Public Class FMatPPreciosPrimera
         Try
             ' The join conditions come first, and every later condition is appended to them.
             Dim Sql As String = "PP.COD_LIQ=C.COD_LIQ AND C.COD_TERCERO=T.COD_TERCERO "
-            Sql &= CType(_Sesion.Db, SL.__DB).SQL.CondicionFechas("C.FECHA_COMPRA", TFecha_0.Text, TFecha_1.Text, True)
-            Sql &= CType(_Sesion.Db, SL.__DB).SQL.CondicionFechas("C.FECHA_MATANZA", TFecha_2.Text, TFecha_3.Text, True)
-            Sql &= CType(_Sesion.Db, SL.__DB).SQL.DimeFiltroSucesivo("C", "COD_LIQ", TId.Text, , , ";")
+            Sql &= _Sesion.Db.SQL.CondicionFechas("C.FECHA_COMPRA", TFecha_0.Text, TFecha_1.Text, True)
+            Sql &= _Sesion.Db.SQL.CondicionFechas("C.FECHA_MATANZA", TFecha_2.Text, TFecha_3.Text, True)
+            Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("C", "COD_LIQ", TId.Text, , , ";")
 
-            Sql &= CType(_Sesion.Db, SL.__DB).SQL.DimeFiltroSucesivo("C", "COD_TERCERO", TCliente.Text, , , ";")
+            Sql &= _Sesion.Db.SQL.DimeFiltroSucesivo("C", "COD_TERCERO", TCliente.Text, , , ";")
 
             Return Sql
         Catch ex As Exception
@@ -145,7 +145,7 @@ Public Class FMatPPreciosPrimera
                         If MsgBox("¿Desea borrar el registro actual?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                             Dim Sql As String
                             Sql = "DELETE FROM TB_PRECIOS_PRIMERA WHERE COD_LIQ='" & Id.Replace("'", "''") & "'"
-                            CType(_Sesion.Db, SL.__DB).EjecutarSql(Sql)
+                            _Sesion.Db.EjecutarSql(Sql)
                             RellenaLV()
 
                         End If

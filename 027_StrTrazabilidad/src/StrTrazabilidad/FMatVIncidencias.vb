@@ -73,7 +73,7 @@ Class FMatVIncidencias
             Sql = Sql & " FROM MV_Incidencias"
             Sql = Sql & " WHERE " & StrTrazabilidad.StrT.Doc.MatV.Incidencias.DimeCondicion(z_Id, z_Linea, z_Incidencia)
 
-            Dim Cajas As Object() = CType(_Sesion.Db, SL.__DB).DimeValorCampos(Sql)
+            Dim Cajas As Object() = _Sesion.Db.DimeValorCampos(Sql)
             If Cajas IsNot Nothing Then
                 ' The indexes follow the column order of the SELECT above.
                 Me.TIncidencia.Text = z_Incidencia
@@ -111,19 +111,19 @@ Class FMatVIncidencias
                 ' Insert
                 Sql = "INSERT INTO MV_Incidencias () VALUES ()"
 
-                Sql = CType(_Sesion.Db, SL.__DB).SQL.ColocarCampoINSERT(Sql, "Id", Me.z_Id.ToString, False)
-                Sql = CType(_Sesion.Db, SL.__DB).SQL.ColocarCampoINSERT(Sql, "Linea", Me.z_Linea.ToString, False)
-                Sql = CType(_Sesion.Db, SL.__DB).SQL.ColocarCampoINSERT(Sql, "Incidencia", Me.TIncidencia.Text, True)
-                Sql = CType(_Sesion.Db, SL.__DB).SQL.ColocarCampoINSERT(Sql, "Descripcion", Me.TDescripcion.Text, True)
-                Sql = CType(_Sesion.Db, SL.__DB).SQL.ColocarCampoINSERT(Sql, "NetoDecomisado", CType(_Sesion.Db, SL.__DB).SQL.A_Numero(Me.TNetoDecomisado.Text.A_Double), False)
-                Sql = CType(_Sesion.Db, SL.__DB).SQL.ColocarCampoINSERT(Sql, "Observacion", Me.TObservacion.Text, True)
+                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "Id", Me.z_Id.ToString, False)
+                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "Linea", Me.z_Linea.ToString, False)
+                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "Incidencia", Me.TIncidencia.Text, True)
+                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "Descripcion", Me.TDescripcion.Text, True)
+                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "NetoDecomisado", _Sesion.Db.SQL.A_Numero(Me.TNetoDecomisado.Text.A_Double), False)
+                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "Observacion", Me.TObservacion.Text, True)
             Else
                 ' Update
                 Sql = "UPDATE MV_Incidencias SET"
-                Sql = Sql & " Incidencia=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas(Me.TIncidencia.Text)
-                Sql = Sql & ",Descripcion=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas(Me.TDescripcion.Text)
-                Sql = Sql & ",NetoDecomisado=" & CType(_Sesion.Db, SL.__DB).SQL.A_Numero(Me.TNetoDecomisado.Text.A_Double)
-                Sql = Sql & ",Observacion=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas(Me.TObservacion.Text)
+                Sql = Sql & " Incidencia=" & _Sesion.Db.SQL.PonComillas(Me.TIncidencia.Text)
+                Sql = Sql & ",Descripcion=" & _Sesion.Db.SQL.PonComillas(Me.TDescripcion.Text)
+                Sql = Sql & ",NetoDecomisado=" & _Sesion.Db.SQL.A_Numero(Me.TNetoDecomisado.Text.A_Double)
+                Sql = Sql & ",Observacion=" & _Sesion.Db.SQL.PonComillas(Me.TObservacion.Text)
                 Sql = Sql & " WHERE " & StrTrazabilidad.StrT.Doc.MatV.Incidencias.DimeCondicion(Me.z_Id, Me.z_Linea, Me.z_Incidencia)
 
             End If
@@ -131,7 +131,7 @@ Class FMatVIncidencias
 
             ' A zero result from EjecutarSql is reported as a save error, and the dialog stays
             ' open.
-            If CType(_Sesion.Db, SL.__DB).EjecutarSql(Sql, False) <> 0 Then
+            If _Sesion.Db.EjecutarSql(Sql, False) <> 0 Then
                 ' This leaves the saved code readable by the caller after OK.
                 Me.z_Incidencia = Me.TIncidencia.Text
                 Me.DialogResult = Windows.Forms.DialogResult.OK
