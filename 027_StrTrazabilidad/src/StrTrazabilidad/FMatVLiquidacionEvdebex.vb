@@ -36,13 +36,13 @@ Public Class FMatVLiquidacionEvdebex
             '---------------------------------------------------------------------------------------------------------
             Dim SQL As String = "SELECT * FROM MV_LiquidacionLinea"
             ' The type filter always applies, even when the type box is blank.
-            SQL += " WHERE Tipo=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas(TTipo.Text)
+            SQL += " WHERE Tipo=" & _Sesion.Db.SQL.PonComillas(TTipo.Text)
             Dim Texto As String = CoTipoFra.Text
             If Texto <> "" Then
                 ' Only the first letter of the category is used as the filter: "Matanza" gives M,
                 ' "Cueros" C, "Subproductos" S.
                 Texto = Texto.Substring(0, 1).Trim
-                SQL += " AND TipoFra=" & CType(_Sesion.Db, SL.__DB).SQL.PonComillas( Texto )
+                SQL += " AND TipoFra=" & _Sesion.Db.SQL.PonComillas( Texto )
             End If
             SQL += " ORDER BY Tipo,TipoFra,Orden,Codigo"
             '---------------------------------------------------------------------------------------------------------
@@ -63,8 +63,7 @@ Public Class FMatVLiquidacionEvdebex
     End Sub
 
     Private Sub TSB_Nuevo_Click(sender As Object, e As EventArgs) Handles TSB_Nuevo.Click
-        Dim Ok As Boolean = StrT.Doc.MatV.Liquidacion.Tipos.PantallaNuevo
-        If Ok Then RellenaLV ()
+        If StrT.Doc.MatV.Liquidacion.Tipos.PantallaNuevo Then RellenaLV ()
     End Sub
 
     Private Sub TSB_Editar_Click(sender As Object, e As EventArgs) Handles TSB_Editar.Click
@@ -102,8 +101,7 @@ Public Class FMatVLiquidacionEvdebex
                 Case Keys.F5
                     ' KeyPreview is on, so F5 reaches the form from any control. It refreshes the
                     ' list on the visible tab.
-                    Dim Pag As Integer = Me.TabC.SelectedIndex
-                    Select Case Pag
+                    Select Case Me.TabC.SelectedIndex
                         Case 0
                             RellenaLV()
                         Case 1
@@ -150,8 +148,7 @@ Public Class FMatVLiquidacionEvdebex
 
     Private Sub TSB_DetalleNuevo_Click(sender As Object, e As EventArgs) Handles TSB_DetalleNuevo.Click
         ' The new line gets whatever type is in the box, with no check that it exists.
-        Dim Ok As Boolean = StrT.Doc.MatV.Liquidacion.Tipos.PantallaNuevaLinea( TTipo.Text )
-        If Ok Then RellenaLVDetalle ()
+        If StrT.Doc.MatV.Liquidacion.Tipos.PantallaNuevaLinea( TTipo.Text ) Then RellenaLVDetalle ()
     End Sub
 
     Private Sub TSB_DetalleEditar_Click(sender As Object, e As EventArgs) Handles TSB_DetalleEditar.Click
