@@ -224,7 +224,7 @@ Public Class FFichaCalidad
                 If Row(3).ToString <> "" Then CoValor.Text = Row(3).ToString
                 ' Apto can arrive as a bit, text or null. Null gives an empty string, which
                 ' selects the blank item.
-                Select Case CStr(Row(4).ToString).ToUpper.Trim
+                Select Case Row(4).ToString.ToUpper.Trim
                     Case "TRUE", "1", "SI", "S", "VERDADERO", "V"
                         CoApto.SelectedIndex = 1
                     Case ""

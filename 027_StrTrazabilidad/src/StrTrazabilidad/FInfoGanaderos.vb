@@ -85,14 +85,14 @@ Public Class FInfoGanaderos
             LCuentaAtras.Text = "..##.."
             'Deshabilitamos la Timer todo el tiempo que haya carga
 
-            LCuentaAtras.Text = CInt(TIntervalo.Text.A_Integer).ToString
+            LCuentaAtras.Text = TIntervalo.Text.A_Integer.ToString
             RellenaLista(_StrGridPte, True)
             RellenaLista(_StrGridFin, False)
             Timer2.Start()
 
             'Nos guardamos el valor en milisegundos del tiempo
             'transcurrido entre refrescos
-            I = CInt(TIntervalo.Text.A_Integer * 1000)
+            I = TIntervalo.Text.A_Integer * 1000
             Timer1.Interval = I
             If I > 0 Then
                 Timer1.Start()

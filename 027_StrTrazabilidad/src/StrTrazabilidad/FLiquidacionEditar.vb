@@ -89,7 +89,7 @@ Public Class FLiquidacionEditar
                 Me.LCuotaIVA.Text = Format(_Sesion.Db.A_Double(DataRow(9)), FormatoImportes)
                 ' The total is base plus VAT minus withholding. For example, base 1000, VAT 210
                 ' and withholding 20 give 1190. Gross and discount are not part of this sum.
-                Me.LImporte.Text = Format(_Sesion.Db.A_Double(DataRow(5)) + _Sesion.Db.A_Double(DataRow(9)) - CDbl(_Sesion.Db.A_Double(DataRow(7))), FormatoImportes)
+                Me.LImporte.Text = Format(_Sesion.Db.A_Double(DataRow(5)) + _Sesion.Db.A_Double(DataRow(9)) - _Sesion.Db.A_Double(DataRow(7)), FormatoImportes)
                 Me.LBruto.Text = Format(_Sesion.Db.A_Double(DataRow("IMPORTE_BRUTO")), FormatoImportes)
                 Me.LPDto.Text = DataRow("P_DTO").ToString
                 Me.LDescuento.Text = Format(_Sesion.Db.A_Double(DataRow("IMPORTE_DTO")), FormatoImportes)
