@@ -22,33 +22,33 @@ Public Class FMensajesInstantaneos
 
     Private Sub BEnviar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BEnviar.Click
 
-        Dim A As String = TDestinatarios.Text
-        Dim U As String
+        Dim Pendientes As String = TDestinatarios.Text
+        Dim Destinatario As String
 
         Try
             Dim Mensaje As String = TMensaje.Text
-            If Mensaje = "" Or A = "" Then
+            If Mensaje = "" Or Pendientes = "" Then
                 MsgBox("Faltan datos")
                 Exit Sub
             End If
 
 
-            Do Until A = ""
-                U = SL.Datos.VCad(A, ";")
-                Dim InS As Integer = InStr(U, "]")
+            Do Until Pendientes = ""
+                Destinatario = SL.Datos.VCad(Pendientes, ";")
+                Dim InS As Integer = InStr(Destinatario, "]")
                 If InS > 0 Then
                     ' InStr is 1-based and Substring 0-based, so Substring(InS) drops everything
                     ' through the "]": "[3]PC01" gives InS 3 and "PC01".
-                    U = U.Substring(InS)
+                    Destinatario = Destinatario.Substring(InS)
                 End If
 
                 ' Quotes are removed from the recipient and become apostrophes in the text, so
                 ' neither can end a quoted argument early.
-                Dim Orden As String = "NET SEND """ & Replace(U, """", "") & """ """ & Replace(Mensaje, """", "'") & """"
+                Dim Orden As String = "NET SEND """ & Replace(Destinatario, """", "") & """ """ & Replace(Mensaje, """", "'") & """"
                 ' Shell does not wait, so every recipient's command starts without blocking the
                 ' loop.
-                Dim Dummy As Double = Microsoft.VisualBasic.Shell(Orden, 1)
-                Me.DialogResult = 1
+                Dim Dummy As Double = Microsoft.VisualBasic.Shell(Orden, AppWinStyle.NormalFocus)
+                Me.DialogResult = DialogResult.OK
             Loop
         Catch EX As Exception
             SW.Util.MostrarError(EX)
