@@ -38,7 +38,7 @@ Public Class FEtiWatcher
             sRuta = e.FullPath
             sTexto = IO.File.ReadAllText(sRuta)
             If sTexto <> "" Then
-                lImp = _ST.Core.Utilidades.Etiquetado.ImprimeEtiqueta(15, sTexto, 1, Nothing, 0)
+                lImp = _ST.Core.Utilidades.Etiquetado.ImprimeEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Sin_definir, sTexto, 1, Nothing, 0)
                 Try
                     ' Deleting the file after printing keeps later events for it from printing the
                     ' label again. A failed print leaves the file for a later event.
