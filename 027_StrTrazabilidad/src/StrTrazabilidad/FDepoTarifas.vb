@@ -130,13 +130,13 @@ Public Class FDepoTarifas
 
     Private Sub TSB_Borrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Borrar.Click
         Try
-            Dim IdCombustible As String = SW.Form.Control.LV.SeleccionId(Me.LV, True)
-            If IdCombustible <> "" Then
+            Dim IdTipoTercero As String = SW.Form.Control.LV.SeleccionId(Me.LV, True)
+            If IdTipoTercero <> "" Then
                 If MsgBox("¿BORRO LA LINEA SELECCIONADA?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    Dim TipoTercero As String = Me.LV.FocusedItem.SubItems(1).Text
-                    Dim CodTercero As String = Me.LV.FocusedItem.SubItems(2).Text
-                    Dim CodCentro As String = Me.LV.FocusedItem.SubItems(3).Text
-                    Dim Sql As String = "DELETE FROM TB_DEPO_TARIFA WHERE TIPO_TERCERO='" & Replace(IdCombustible, "'", "''") & "' AND COD_TERCERO='" & Replace(TipoTercero, "'", "''") & "' AND COD_CENTRO='" & Replace(CodTercero, "'", "''") & "' AND CODIGO='" & Replace(CodCentro, "'", "''") & "'"
+                    Dim CodTercero As String = Me.LV.FocusedItem.SubItems(1).Text
+                    Dim CodCentro As String = Me.LV.FocusedItem.SubItems(2).Text
+                    Dim CodCodigo As String = Me.LV.FocusedItem.SubItems(3).Text
+                    Dim Sql As String = "DELETE FROM TB_DEPO_TARIFA WHERE TIPO_TERCERO='" & Replace(IdTipoTercero, "'", "''") & "' AND COD_TERCERO='" & Replace(CodTercero, "'", "''") & "' AND COD_CENTRO='" & Replace(CodCentro, "'", "''") & "' AND CODIGO='" & Replace(CodCodigo, "'", "''") & "'"
                     If _Sesion.Db.EjecutarSql(Sql, False) Then
                         Me.RellenaLV()
                     Else
