@@ -251,7 +251,7 @@ Public Class FDevolucion
     ''' </summary>
     Private Function ColocarId(ByVal Id As String) As Boolean
         Try
-            Dim Where As String
+            Dim Campos As String
             Dim R() As Object
 
             If Id = "" Then Return True
@@ -264,20 +264,20 @@ Public Class FDevolucion
                 ' through a recursive call.
                 Dim TRs As DataTable = _ST.Core.Empresa.ProduccionAgrupaciones.DimeElementos(Id)
                 If Not TRs Is Nothing Then
-                    Dim I As Integer = 0
-                    Dim O As Integer = 0
+                    Dim Correctos As Integer = 0
+                    Dim Fallos As Integer = 0
                     For Each TR As DataRow In TRs.Rows
                         Dim xId As String = TR(0).ToString
                         If xId <> "" Then
                             If ColocarId(xId) Then
-                                I += 1
+                                Correctos += 1
                             Else
-                                O += 1
+                                Fallos += 1
                             End If
                         End If
                     Next
-                    If O = 0 Then Return True
-                    MsgBox("Hubo " & O & " fallos retornando mercancía devuelta.")
+                    If Fallos = 0 Then Return True
+                    MsgBox("Hubo " & Fallos & " fallos retornando mercancía devuelta.")
                 End If
                 ' Returns True even with failures or no elements; failures are only reported in
                 ' the message.
@@ -298,11 +298,11 @@ Public Class FDevolucion
             ' Both field lists must keep the same order because R is read by position: 0 article,
             ' 1 order, 2 net weight, 3 packages, 4 customer, 5 price, 6 display article, 7 order
             ' line. The first list has no line number, hence the literal 0.
-            Where = "COD_ARTICULO,COD_PEDIDO,PESO_BRUTO-TARA,N_ELEM,COD_VENTA,PrecioVenta,ArticuloExp,0"
-            R = Elemento.DimeDatos(Id, Where, True)
+            Campos = "COD_ARTICULO,COD_PEDIDO,PESO_BRUTO-TARA,N_ELEM,COD_VENTA,PrecioVenta,ArticuloExp,0"
+            R = Elemento.DimeDatos(Id, Campos, True)
             If R Is Nothing Then
-                Where = "COD_ARTICULO,COD_PEDIDO_VENTA,PESO_BRUTO-TARA,NUM_BULTOS,COD_CLIENTE,PrecioVenta,COD_ARTICULO,LIN_PEDIDO"
-                R = Elemento.DimeDatarow(Id, Where)?.ItemArray
+                Campos = "COD_ARTICULO,COD_PEDIDO_VENTA,PESO_BRUTO-TARA,NUM_BULTOS,COD_CLIENTE,PrecioVenta,COD_ARTICULO,LIN_PEDIDO"
+                R = Elemento.DimeDatarow(Id, Campos)?.ItemArray
             End If
             If R Is Nothing Then
                 DarMensaje("No encontrado " & Id)
@@ -355,19 +355,19 @@ Public Class FDevolucion
                 ' skipped.
                 Ids = Ids.Replace(vbCrLf, vbLf)
                 Dim Vector() As String = Ids.Split(vbLf)
-                Dim I As Integer = 0
-                Dim O As Integer = 0
+                Dim Correctos As Integer = 0
+                Dim Fallos As Integer = 0
                 For Each Id As String In Vector
                     If Id <> "" Then
                         If ColocarId(Id) Then
-                            I += 1
+                            Correctos += 1
                         Else
-                            O += 1
+                            Fallos += 1
                         End If
                     End If
                 Next
-                Dim RS As String = I & " registros procesados correctamente"
-                If O <> 0 Then RS = RS & vbCrLf & " *** " & O.ToString & " FALLOS "
+                Dim RS As String = Correctos & " registros procesados correctamente"
+                If Fallos <> 0 Then RS = RS & vbCrLf & " *** " & Fallos.ToString & " FALLOS "
                 MsgBox(RS)
             End If
         Catch ex As Exception
