@@ -312,16 +312,16 @@ Public Class FMatanzaPorcinoPartidas
         Try
             Dim Tercero As String
             Dim Partida As String
-            Dim Liqcoc As String
+            Dim Liquidacion As String
 
 
             Tercero = ""
             Partida = ""
-            Liqcoc = ""
-            If DimeTerceroPartidaActual(Tercero, Partida, Liqcoc) Then
+            Liquidacion = ""
+            If DimeTerceroPartidaActual(Tercero, Partida, Liquidacion) Then
                 ' An empty settlement column means the batch has no settlement to open.
-                If Liqcoc <> "" Then
-                    ClMatanzaPorcino.Liquidaciones.PantallaEditar(Liqcoc)
+                If Liquidacion <> "" Then
+                    ClMatanzaPorcino.Liquidaciones.PantallaEditar(Liquidacion)
                 Else
                     MsgBox("NO HAY LIQUIDACION", MsgBoxStyle.OkOnly)
                 End If
