@@ -156,7 +156,7 @@ Public Class FCodigosComprobacion
                             Else
                                 Dim EAN_Art As String = _ST.Core.Empresa.Articulos.ValorCampo(Art, "EAN_FABRICANTE2", False).ToString
                                 Dim EanPreImporte As String = _ST.Core.Empresa.Articulos.ValorCampo(Art, "ETI_EAN_PRE_IMPORTE", False).ToString
-                                Dim EanPreVacio As String = _ST.Core.Empresa.Articulos.ValorCampo(Art, "ETI_EAN_PRE_PESO", False).ToString
+                                Dim EanPrePeso As String = _ST.Core.Empresa.Articulos.ValorCampo(Art, "ETI_EAN_PRE_PESO", False).ToString
                                 ' A tray passes if its first 7 characters equal either prefix
                                 ' field, or its first 12 equal those of EAN_FABRICANTE2; one
                                 ' failing tray fails the whole box.
@@ -168,7 +168,7 @@ Public Class FCodigosComprobacion
                                     If PreEan13 = EanPreImporte Then
                                         Bien = True
                                     Else
-                                        If PreEan13 = EanPreVacio Then
+                                        If PreEan13 = EanPrePeso Then
                                             Bien = True
                                         End If
                                     End If
