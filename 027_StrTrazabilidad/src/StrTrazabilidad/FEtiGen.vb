@@ -52,13 +52,13 @@ Public Class FEtiGen
             Dim ok As Boolean
             Elem.AsignarDatosBasicos(LOG, "", "Matanza", "Almacen", fec, fec, "", "", "0", "", "", 0, 0, "", "", "", "", True)
             ' The value returned here is what BorrarElemento gets to delete this same element.
-            Dim files As String = Elem.GrabarNuevo("", "ELEM_RECEPCION")
+            Dim IdElemento As String = Elem.GrabarNuevo("", "ELEM_RECEPCION")
 
             ok = Elem.SacarEtiqueta(__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Generica, codEtiqueta, "", 0, "", LInfoCom, 0, False)
             ' The pause runs before the element is deleted, so it stays stored while the label
             ' prints.
             If pausa <> 0 Then Call SL.Sistema.Pausa(pausa)
-            _ST.Core.Empresa.ProduccionElementos.BorrarElemento(files, False, "", False, False, False, False, "")
+            _ST.Core.Empresa.ProduccionElementos.BorrarElemento(IdElemento, False, "", False, False, False, False, "")
 
             Return ok
 
