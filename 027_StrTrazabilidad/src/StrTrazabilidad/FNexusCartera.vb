@@ -30,15 +30,15 @@ Public Class FNexusCartera
                         If lt <> "" Then
 
                             ' Fecha factura, CodTercero, CodMoneda,TipoContable, Serie, Número, EsCompra (0-1),DocPago,Referencia, Fecha vencimiento, Importe, Banco,
-                            Dim ll As String() = l.Split(Chr(9))
+                            Dim columnas As String() = l.Split(Chr(9))
                             ' Exactly 12 tab-separated columns are required. A trailing tab adds a
                             ' thirteenth column and rejects the row.
-                            If ll.GetUpperBound(0) = 11 Then
+                            If columnas.GetUpperBound(0) = 11 Then
                                 ' CBool accepts "0" and "1", but other text throws and jumps to
                                 ' the Catch. The remaining rows are then skipped, and the text box
                                 ' keeps every row, including those already generated.
-                                Dim esCompra As Boolean = CBool(ll(6))
-                                Dim codTercero As String = ll(1)
+                                Dim esCompra As Boolean = CBool(columnas(6))
+                                Dim codTercero As String = columnas(1)
                                 ' A code that is not exactly six digits is looked up by
                                 ' CALIF_ZONA. If no match is found, the code is used as typed.
                                 If codTercero.Length <> 6 OrElse Not IsNumeric(codTercero) Then
@@ -51,16 +51,16 @@ Public Class FNexusCartera
 
                                 Dim nexusTercero As String = ""
                                 If ClNexus.ExportarTercero("", codTercero, esCompra, lm, , nexusTercero) Then
-                                    Dim codContable As String = ll(0)
-                                    Dim codmoneda As String = ll(2)
-                                    Dim tipoContable As String = ll(3)
-                                    Dim serieTrazabilidad As String = ll(4)
-                                    Dim numTrazabilidad As String = ll(5)
-                                    Dim docPago As String = ll(7)
-                                    Dim referenciaCarF As String = ll(8)
-                                    Dim fvto As String = ll(9)
-                                    Dim importe As Double = ll(10).A_Double
-                                    Dim bancoNexus As String = ll(11)
+                                    Dim codContable As String = columnas(0)
+                                    Dim codmoneda As String = columnas(2)
+                                    Dim tipoContable As String = columnas(3)
+                                    Dim serieTrazabilidad As String = columnas(4)
+                                    Dim numTrazabilidad As String = columnas(5)
+                                    Dim docPago As String = columnas(7)
+                                    Dim referenciaCarF As String = columnas(8)
+                                    Dim fvto As String = columnas(9)
+                                    Dim importe As Double = columnas(10).A_Double
+                                    Dim bancoNexus As String = columnas(11)
                                     Dim idrem As Decimal = StrNax.CarteraNuevo(codContable, nexusTercero, codmoneda, serieTrazabilidad, numTrazabilidad, esCompra, docPago, referenciaCarF, fvto, importe, tipoContable, 0, bancoNexus)
                                     ' A zero id is the only failure signal from CarteraNuevo.
                                     If idrem = 0 Then
