@@ -8,7 +8,7 @@ Imports StrExtensiones
 Namespace StrTrazabilidad
 Public Class FDespieces
     Public FinalizarAlCerrar As Boolean
-    Private bi As Integer
+    Private _Profundidad As Integer
 
     Private Sub FDespieces_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -72,14 +72,14 @@ Public Class FDespieces
             Dim dt As DataTable
             Dim drRow As DataRow
 
-            ' bi counts how deeply RellenaRama is nested across its recursive calls. A breakdown
+            ' _Profundidad counts how deeply RellenaRama is nested across its recursive calls. A breakdown
             ' where an element contains itself would otherwise recurse forever, so the walk stops
             ' at 100 levels, warns the user once, and each level gives back its count on the way out.
-            If bi < 0 Then bi = 0
-            bi = bi + 1
-            If bi > 100 Then
+            If _Profundidad < 0 Then _Profundidad = 0
+            _Profundidad = _Profundidad + 1
+            If _Profundidad > 100 Then
                 MsgBox("Los despieces están mal definidos. Un elemento no puede contenerse a si mismo", MsgBoxStyle.OkOnly)
-                bi = bi - 1
+                _Profundidad = _Profundidad - 1
                 Return False
             End If
 
@@ -125,41 +125,41 @@ Public Class FDespieces
                             TVN1.Tag = "H~" & drRow(0).ToString & "~P~" & sPadre & "~D~" & sDespiece
                             TVN1.Text = Extensiones.AjustaLongitud(drRow(0).ToString, 10, False) & " " & drRow(1).ToString
                             TVN.Nodes.Add(TVN1)
-                            If Not RellenaRama(TVN1) Then bi = bi - 1 : Return False
+                            If Not RellenaRama(TVN1) Then _Profundidad = _Profundidad - 1 : Return False
                         Next drRow
                     End If
                 End If
             End If
-            ' Decrement on the normal exit so bi tracks the current depth, not the total number of
+            ' Decrement on the normal exit so _Profundidad tracks the current depth, not the total number of
             ' nodes visited.
-            bi = bi - 1
+            _Profundidad = _Profundidad - 1
             Return True
         Catch ex As Exception
             Util.MostrarError(ex, "")
-            bi = bi - 1
+            _Profundidad = _Profundidad - 1
         End Try
     End Function
 
     Private Function DimeDatosNode(ByVal TVN As TreeNode, ByRef Despiece As String, ByRef Padre As String, ByRef Hijo As String) As Boolean
         Try
-            Dim ss As String
+            Dim sTag As String
             Despiece = "" : Padre = "" : Hijo = ""
-            ss = TVN.Tag.ToString
-            If ss = "" Then Return False
+            sTag = TVN.Tag.ToString
+            If sTag = "" Then Return False
             ' Tags are built as "D~despiece", "P~padre~D~despiece" or "H~hijo~P~padre~D~despiece".
             ' The two-character prefix tells which fields are present, so the tag builders in
             ' RellenaArbol and RellenaRama must keep this layout.
-            If ss.Substring(0, 2) = "D~" Then
-                Despiece = ss.Substring(2)
-            ElseIf ss.Substring(0, 2) = "P~" Then
-                ss = ss.Substring(2)
-                Padre = Datos.VCad(ss, "~D~")
-                Despiece = ss
-            ElseIf ss.Substring(0, 2) = "H~" Then
-                ss = ss.Substring(2)
-                Hijo = Datos.VCad(ss, "~P~")
-                Padre = Datos.VCad(ss, "~D~")
-                Despiece = ss
+            If sTag.Substring(0, 2) = "D~" Then
+                Despiece = sTag.Substring(2)
+            ElseIf sTag.Substring(0, 2) = "P~" Then
+                sTag = sTag.Substring(2)
+                Padre = Datos.VCad(sTag, "~D~")
+                Despiece = sTag
+            ElseIf sTag.Substring(0, 2) = "H~" Then
+                sTag = sTag.Substring(2)
+                Hijo = Datos.VCad(sTag, "~P~")
+                Padre = Datos.VCad(sTag, "~D~")
+                Despiece = sTag
             End If
             Return True
         Catch ex As Exception
@@ -201,14 +201,14 @@ Public Class FDespieces
 
     Private Sub BEditar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BEditar.Click, EditarDespieceToolStripMenuItem.Click
         Try
-            Dim s As String = ""
+            Dim sDespiece As String = ""
             If Not TV.SelectedNode Is Nothing Then
                 Dim ed As New SW.FEdRegistro
                 Dim TVN As TreeNode = TV.SelectedNode, Padre As String = "", Hijo As String = ""
-                DimeDatosNode(TVN, s, Padre, Hijo)
-                If Not s = "" Then
+                DimeDatosNode(TVN, sDespiece, Padre, Hijo)
+                If Not sDespiece = "" Then
                     ' The tree is rebuilt only when the edit dialog returns OK.
-                    If _ST.Core.Empresa.Despieces.WinPantallaEditar(s, "") = DialogResult.OK Then
+                    If _ST.Core.Empresa.Despieces.WinPantallaEditar(sDespiece, "") = DialogResult.OK Then
                         RellenaArbol()
                     End If
                 End If
@@ -221,12 +221,12 @@ Public Class FDespieces
     Private Sub BBorrar_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles BBorrar.Click, BorrarDespieceToolStripMenuItem.Click
         Try
             If Not TV.SelectedNode Is Nothing Then
-                Dim s As String = ""
+                Dim sDespiece As String = ""
                 Dim TVN As TreeNode, Padre As String = "", Hijo As String = ""
                 TVN = TV.SelectedNode
-                If DimeDatosNode(TVN, s, Padre, Hijo) Then
-                    If Not s = "" Then
-                        If _ST.Core.Empresa.Despieces.BorrarWin(s, True) Then RellenaArbol()
+                If DimeDatosNode(TVN, sDespiece, Padre, Hijo) Then
+                    If Not sDespiece = "" Then
+                        If _ST.Core.Empresa.Despieces.BorrarWin(sDespiece, True) Then RellenaArbol()
                     End If
                 End If
             End If
