@@ -276,8 +276,8 @@ Salida:
             ' Detail lines start 8 spaces in. Titles use MargenInicial - 3, so they stand 3
             ' columns to the left.
             Dim MargenInicial As Int16 = 8
-            Dim sTT As String
-            sTT = Space(MargenInicial)
+            Dim sMargen As String
+            sMargen = Space(MargenInicial)
 
             ' The list is rebuilt first so the report matches the current filters.
             RellenaLV()
@@ -289,15 +289,15 @@ Salida:
             FT = New System.Drawing.Font("Verdana", 8, FontStyle.Regular)
             SPR.DibujaTexto("T", Space(MargenInicial - 3) & "PAGOS DE COMPRAS", FC)
             SPR.DibujaTexto("T", "", FC)
-            If TId.Text <> "" Then SPR.DibujaTexto("N", sTT & "PAGOS: " & TId.Text, FT)
-            If TMedioPago.Text <> "" Then SPR.DibujaTexto("N", sTT & "MEDIOS DE PAGO: " & TMedioPago.Text, FT)
-            If TBanco.Text <> "" Then SPR.DibujaTexto("N", sTT & "BANCOS: " & TBanco.Text, FT)
+            If TId.Text <> "" Then SPR.DibujaTexto("N", sMargen & "PAGOS: " & TId.Text, FT)
+            If TMedioPago.Text <> "" Then SPR.DibujaTexto("N", sMargen & "MEDIOS DE PAGO: " & TMedioPago.Text, FT)
+            If TBanco.Text <> "" Then SPR.DibujaTexto("N", sMargen & "BANCOS: " & TBanco.Text, FT)
             SPR.DibujaTexto("N", "", FT)
-            If IsDate(TFecha_2.Text) Then SPR.DibujaTexto("N", sTT & "FECHA INICIAL: " & TFecha_2.Text, FT)
-            If IsDate(TFecha_3.Text) Then SPR.DibujaTexto("N", sTT & "FECHA FINAL:   " & TFecha_3.Text, FT)
+            If IsDate(TFecha_2.Text) Then SPR.DibujaTexto("N", sMargen & "FECHA INICIAL: " & TFecha_2.Text, FT)
+            If IsDate(TFecha_3.Text) Then SPR.DibujaTexto("N", sMargen & "FECHA FINAL:   " & TFecha_3.Text, FT)
             SPR.DibujaTexto("N", "", FT)
-            If IsDate(TFecha_0.Text) Then SPR.DibujaTexto("N", sTT & "VENCIMIENTO INICIAL: " & TFecha_0.Text, FT)
-            If IsDate(TFecha_1.Text) Then SPR.DibujaTexto("N", sTT & "VENCIMIENTO FINAL: " & TFecha_1.Text, FT)
+            If IsDate(TFecha_0.Text) Then SPR.DibujaTexto("N", sMargen & "VENCIMIENTO INICIAL: " & TFecha_0.Text, FT)
+            If IsDate(TFecha_1.Text) Then SPR.DibujaTexto("N", sMargen & "VENCIMIENTO FINAL: " & TFecha_1.Text, FT)
             For I = 0 To LV.Items.Count - 1
                 Dim It As ListViewItem
                 It = (LV.Items(I))
@@ -305,14 +305,14 @@ Salida:
                 If MP <> MPAnte Then
                     ' ImprimeSubtotal resets Cont and Subtotal through ByRef. Because of that, the
                     ' bank check below prints no second subtotal for the same group.
-                    If Cont > 0 Then ImprimeSubtotal(SPR, MedioPago, Cont, Subtotal, sTT, sBancoAnte)
+                    If Cont > 0 Then ImprimeSubtotal(SPR, MedioPago, Cont, Subtotal, sMargen, sBancoAnte)
                     ' This prints the running total for the payment method that just ended.
                     ' ImprimeSubtotal then resets ContTotal and ImporteTotal to 0, so each method
                     ' gets its own total.
                     If ContTotal > 0 Then
                         SPR.DibujaTexto("N", "", FT)
                         SPR.DibujaTexto("N", "", FT)
-                        ImprimeSubtotal(SPR, MedioPago, ContTotal, ImporteTotal, sTT, "")
+                        ImprimeSubtotal(SPR, MedioPago, ContTotal, ImporteTotal, sMargen, "")
                     End If
                     SPR.DibujaTexto("N", "", FC)
                     SPR.DibujaTexto("N", "", FC)
@@ -323,16 +323,16 @@ Salida:
                 End If
                 Banco = It.SubItems(3).Text
                 If Banco <> BancoAnte OrElse MP <> MPAnte Then
-                    If Cont > 0 Then ImprimeSubtotal(SPR, MedioPago, Cont, Subtotal, sTT, sBancoAnte)
+                    If Cont > 0 Then ImprimeSubtotal(SPR, MedioPago, Cont, Subtotal, sMargen, sBancoAnte)
                     SPR.DibujaTexto("T", "", FC)
                     SPR.DibujaTexto("T", "", FC)
                     SPR.DibujaTexto("T", Space(MargenInicial - 3) & Banco & "  " & It.SubItems(4).Text, FC)
-                    S = sTT & "REFERENCIA  PROVEEDOR                         LIQUIDACION VENCIMIENTO      IMPORTE"
+                    S = sMargen & "REFERENCIA  PROVEEDOR                         LIQUIDACION VENCIMIENTO      IMPORTE"
                     SPR.DibujaTexto("T", S, FT)
                 End If
                 Cont = Cont + 1
                 ContTotal = ContTotal + 1
-                Importe = ImprimeLinea(SPR, I, sTT)
+                Importe = ImprimeLinea(SPR, I, sMargen)
                 ' Subtotals and totals are summed from the EUR column, so groups with mixed
                 ' currencies add up correctly.
                 Importe = A_Double(LV.Items(I).SubItems(17).Text)
@@ -347,12 +347,12 @@ Salida:
             ' Flushes the last bank group and the last payment-method total, which no later change
             ' of row would trigger.
             If Cont > 0 Then
-                ImprimeSubtotal(SPR, MedioPago, Cont, Subtotal, sTT, sBancoAnte)
+                ImprimeSubtotal(SPR, MedioPago, Cont, Subtotal, sMargen, sBancoAnte)
             End If
             If ContTotal > 0 Then
                 SPR.DibujaTexto("T", "", FT)
                 SPR.DibujaTexto("T", "", FT)
-                ImprimeSubtotal(SPR, MedioPago, ContTotal, ImporteTotal, sTT, "")
+                ImprimeSubtotal(SPR, MedioPago, ContTotal, ImporteTotal, sMargen, "")
             End If
             SPR.IniciaImpresion()
             SW.Util.DarMensaje("OK")
@@ -366,7 +366,7 @@ Salida:
     ''' Cont and Importe are ByRef and set to 0 after printing, so the caller's counters start the
     ''' next group from zero.
     ''' </summary>
-    Private Function ImprimeSubtotal(ByRef SPR As StrPrint.StrPrint, ByRef MedioPago As String, ByRef Cont As Integer, ByRef Importe As Double, ByRef sTT As String, ByRef Banco As String) As Boolean
+    Private Function ImprimeSubtotal(ByRef SPR As StrPrint.StrPrint, ByRef MedioPago As String, ByRef Cont As Integer, ByRef Importe As Double, ByRef sMargen As String, ByRef Banco As String) As Boolean
         Try
             Dim s As String
             s = ""
@@ -376,7 +376,7 @@ Salida:
             Cont = 0
             Importe = 0
             Dim FT As New System.Drawing.Font("Verdana", 8, FontStyle.Bold)
-            SPR.DibujaTexto("N", sTT + s, FT)
+            SPR.DibujaTexto("N", sMargen + s, FT)
             Return True
         Catch ex As Exception
             SW.Util.MostrarError(ex)
@@ -387,12 +387,12 @@ Salida:
     ''' Prints one detail row in the column layout of the heading printed in ImprRelacionPagos.
     ''' Returns the amount in the row's own currency.
     ''' </summary>
-    Private Function ImprimeLinea(ByRef SPR As StrPrint.StrPrint, ByRef I As Integer, ByRef sTT As String) As Double
+    Private Function ImprimeLinea(ByRef SPR As StrPrint.StrPrint, ByRef I As Integer, ByRef sMargen As String) As Double
         Dim s As String
         Dim s2 As String
         Dim It As ListViewItem
         It = LV.Items(I)
-        s = sTT + STR_PonEspacios(It.SubItems(6).Text, 12, False, False)
+        s = sMargen + STR_PonEspacios(It.SubItems(6).Text, 12, False, False)
         s2 = STR_PonEspacios(It.SubItems(12).Text, 9, False, False) + STR_PonEspacios(It.SubItems(13).Text, 25, False, False)
         ' Supplier code plus name is cut to 33 characters and a space, so LIQUIDACION and the
         ' following columns stay aligned.
