@@ -35,7 +35,7 @@ Public Class FPedidoBarquetas
 
     End Sub
 
-    Private Sub TFecha_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TFechaEntrega.KeyDown
+    Private Sub TFechaEntrega_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TFechaEntrega.KeyDown
         If e.KeyCode = Keys.Enter Then
             If IsDate(TFechaEntrega.Text) Then
                 TNumeroPedido.Focus()
@@ -60,7 +60,7 @@ Public Class FPedidoBarquetas
 
     End Sub
 
-    Private Sub TFecha_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TFechaEntrega.Enter
+    Private Sub TFechaEntrega_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TFechaEntrega.Enter
         TFechaEntrega.SelectAll()
     End Sub
 

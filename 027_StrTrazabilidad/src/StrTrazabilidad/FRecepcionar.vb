@@ -502,7 +502,7 @@ Friend Class FRecepcionar
         End Try
     End Function
 
-    Private Sub BTipoProveedor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTipoProv.Click
+    Private Sub BTipoProv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTipoProv.Click
         Try
             Dim tp As String
             tp = _ST.Core.Empresa.TiposTercero.WinSeleccionarCodigo(Nothing, False, "P", Nothing)
@@ -527,7 +527,7 @@ Friend Class FRecepcionar
         End Try
     End Sub
 
-    Private Sub LvPedidos_KeyDown(sender As Object, e As KeyEventArgs) Handles RaPedidoPrevio.KeyDown, RaNoHayPedidoPrevio.KeyDown, CoUbica.KeyDown, CoPartida.KeyDown
+    Private Sub RaPedidoPrevio_KeyDown(sender As Object, e As KeyEventArgs) Handles RaPedidoPrevio.KeyDown, RaNoHayPedidoPrevio.KeyDown, CoUbica.KeyDown, CoPartida.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.Return

@@ -256,7 +256,7 @@ Friend Class FTareas
         Call SW.Util.MostrarCalendario(Controls.Find("T" & CType(sender, Control).Name.Substring(1), True)(0), "")
     End Sub
 
-    Private Sub CoBorradas_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles CoBorrado.SelectedIndexChanged
+    Private Sub CoBorrado_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles CoBorrado.SelectedIndexChanged
         RellenaLV()
     End Sub
 

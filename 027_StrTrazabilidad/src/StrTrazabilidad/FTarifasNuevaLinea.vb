@@ -139,14 +139,14 @@ Handles TArticulo.TextChanged
         LArticulo.Text = _ST.Core.Empresa.Articulos.DimeNombre(TArticulo.Text)
     End Sub
 
-    Private Sub BPesoHasta_Click(sender As Object,
+    Private Sub BPesoMayorA_Click(sender As Object,
                          e As EventArgs) _
              Handles BPesoMayorA.Click
         Dim valor = ""
         If StrInputBox("Peso hasta:", valor, True, False, "", False, False, True, False) Then TPesoMayorA.Text = valor
     End Sub
 
-    Private Sub BUdsHasta_Click(sender As Object,
+    Private Sub BUdsMayorA_Click(sender As Object,
                          e As EventArgs) _
              Handles BUdsMayorA.Click
         Dim valor = ""

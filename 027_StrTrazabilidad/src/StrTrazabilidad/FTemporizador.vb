@@ -537,7 +537,7 @@ Public Class FTemporizador
         Me.Close()
     End Sub
 
-    Private Sub TareasToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TareasMenuItem.Click
+    Private Sub TareasMenuItem_Click(sender As Object, e As EventArgs) Handles TareasMenuItem.Click
         Try
             Dim F As New FGrDatos
             F.MostrarLista(_Sesion.Db, "SELECT * FROM " & _Sesion.Db.SQL.ColocarPrefijoTabla("TbTemporizadorTareas"), "Temporizador", False, True, True, False, True, Nothing)
@@ -550,7 +550,7 @@ Public Class FTemporizador
 
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles TSM_Ayuda.Click
+    Private Sub TSM_Ayuda_Click(sender As Object, e As EventArgs) Handles TSM_Ayuda.Click
         Dim t As String = "Posibles tareas:" & vbCrLf
         t += "EXE:Programa ejecutable" & vbCrLf
         t += "SQL:Instrucción SQL" & vbCrLf

@@ -3,7 +3,7 @@ Imports StrExtensiones
 Namespace StrTrazabilidad
 Public Class FTraspasoCajas
 
-    Private Sub _BCaja_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCaja_0.Click
+    Private Sub BCaja_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCaja_0.Click
         Try
             ' The code boxes are disabled, so codes are filled through this selector.
             _ST.Core.Utilidades.Seleccionar(TCaja_0, "COD_CAJA,DESCRIPCION", "TB_CAJAS", "", "", "", "Caja origen", False, LCaja_0, "")
@@ -12,7 +12,7 @@ Public Class FTraspasoCajas
         End Try
     End Sub
 
-    Private Sub _BCaja_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCaja_1.Click
+    Private Sub BCaja_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCaja_1.Click
         Try
             _ST.Core.Utilidades.Seleccionar(TCaja_1, "COD_CAJA,DESCRIPCION", "TB_CAJAS", "", "", "", "Caja destino", False, LCaja_1, "")
         Catch excepcion As Exception

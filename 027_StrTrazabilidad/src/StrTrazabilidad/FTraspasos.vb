@@ -98,12 +98,12 @@ Public Class FTraspasos
         End Try
     End Sub
 
-    Private Sub BSelTraspaso_Click(sender As Object, e As EventArgs) Handles BTraspaso.Click
+    Private Sub BTraspaso_Click(sender As Object, e As EventArgs) Handles BTraspaso.Click
         _ST.Core.Utilidades.Seleccionar(TTraspaso, "*", "TB_TRASPASOS", "", "", "CODIGO", "Seleccione traspaso", False, Nothing, "")
     End Sub
 
 
-    Private Sub BTraspaso_Click(sender As Object, e As EventArgs) Handles BEvdebexTraspaso.Click
+    Private Sub BEvdebexTraspaso_Click(sender As Object, e As EventArgs) Handles BEvdebexTraspaso.Click
         Try
             Dim G As New SW.FGrDatos
 
