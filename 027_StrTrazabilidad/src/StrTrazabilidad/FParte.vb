@@ -41,10 +41,10 @@ Public Class FParte
             BVinculosPT.Enabled = False
 
 
-            Dim n As Date, sql As String, Op As String
-            Dim ad As String
+            Dim Ahora As Date, sql As String, Op As String
+            Dim Respuesta As String
             ' Captured once and used as the despiece default.
-            n = Now
+            Ahora = Now
 
             Dim Tipo As String = ""
 
@@ -66,9 +66,9 @@ Public Class FParte
                     Op = "PP"
                 End If
 
-                ad = InputBox("Denominación del parte:")
+                Respuesta = InputBox("Denominación del parte:")
                 ' An empty name, including Cancel, closes the form before anything is written.
-                If ad = "" Then
+                If Respuesta = "" Then
                     DarMensaje("Cancelado")
                     Close()
                     Exit Sub
@@ -77,33 +77,33 @@ Public Class FParte
                     ' column. Text values pass True, and values already formatted as SQL literals
                     ' pass False.
                     sql = "INSERT INTO TB_PARTES () VALUES ()"
-                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "NOMBRE", ad, True)
+                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "NOMBRE", Respuesta, True)
                 End If
 
                 ' Fileteado and pulido default to today, despiece to tomorrow.
                 If Tipo = "F" OrElse Tipo = "P" Then
-                    ad = InputBox("Fecha del parte:", , Format(Now, "d"))
+                    Respuesta = InputBox("Fecha del parte:", , Format(Now, "d"))
                 Else
-                    ad = InputBox("Fecha del parte:", , Format(Now.AddDays(1), "d"))
+                    Respuesta = InputBox("Fecha del parte:", , Format(Now.AddDays(1), "d"))
                 End If
 
                 ' An answer that is not a date leaves FECHA out of the insert. The date prompts
                 ' below do the same.
-                If IsDate(ad) Then
-                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA", _Sesion.Db.SQL.A_Fecha(CDate(ad), False), False)
+                If IsDate(Respuesta) Then
+                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA", _Sesion.Db.SQL.A_Fecha(CDate(Respuesta), False), False)
                 End If
 
-                ad = InputBox("LOTE:")
+                Respuesta = InputBox("LOTE:")
                 ' LOTE is written as the integer value of the answer.
-                sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "LOTE", Format(ad.A_Integer), False)
+                sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "LOTE", Format(Respuesta.A_Integer), False)
 
-                ad = InputBox("PARTIDA:")
-                sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "PARTIDA", ad, True)
+                Respuesta = InputBox("PARTIDA:")
+                sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "PARTIDA", Respuesta, True)
 
 
                 If Tipo = "D" Then
-                    ad = InputBox("NUMERO DE ACTA:")
-                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "NUMERO_ACTA", ad, True)
+                    Respuesta = InputBox("NUMERO DE ACTA:")
+                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "NUMERO_ACTA", Respuesta, True)
                 ElseIf Tipo = "F" Then
 
                 End If
@@ -114,28 +114,28 @@ Public Class FParte
                 Dim f As String = _ST.Core.Empresa.Familias.WinPantallaSeleccionarCodigo("{Codigo},{Nombre}", "", False, "{OmitirAnulados}", "{CampoCodigo}", False, Nothing, "")
                 sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FAMILIA", f, True)
 
-                ad = InputBox("Fecha sacrificio:")
-                If IsDate(ad) Then
-                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA_SACRIFICIO", _Sesion.Db.SQL.A_Fecha(CDate(ad), False), False)
+                Respuesta = InputBox("Fecha sacrificio:")
+                If IsDate(Respuesta) Then
+                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA_SACRIFICIO", _Sesion.Db.SQL.A_Fecha(CDate(Respuesta), False), False)
                 End If
 
-                ad = InputBox("Fecha despiece:", , Format(n, "d"))
-                If IsDate(ad) Then
-                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA_DESPIECE", _Sesion.Db.SQL.A_Fecha(CDate(ad), False), False)
+                Respuesta = InputBox("Fecha despiece:", , Format(Ahora, "d"))
+                If IsDate(Respuesta) Then
+                    sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA_DESPIECE", _Sesion.Db.SQL.A_Fecha(CDate(Respuesta), False), False)
                 End If
 
 
                 If Tipo = "F" Then
-                    If IsDate(ad) Then
-                        ad = InputBox("Fecha FILETEADO:", , Format(DateValue(ad).AddDays(+3), "d"))
-                        If IsDate(ad) Then
-                            sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA_FILETEADO", _Sesion.Db.SQL.A_Fecha(CDate(ad), False), False)
+                    If IsDate(Respuesta) Then
+                        Respuesta = InputBox("Fecha FILETEADO:", , Format(DateValue(Respuesta).AddDays(+3), "d"))
+                        If IsDate(Respuesta) Then
+                            sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA_FILETEADO", _Sesion.Db.SQL.A_Fecha(CDate(Respuesta), False), False)
                         End If
                         ' This default counts 7 days from the fileteado answer, not from despiece.
                         ' For despiece day D the defaults are fileteado D+3 and caducidad D+10.
-                        ad = InputBox("Fecha CADUCIDAD:", , If(IsDate(ad), Format(DateValue(ad).AddDays(+7), "d"), ""))
-                        If IsDate(ad) Then
-                            sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA_CADUCIDAD", _Sesion.Db.SQL.A_Fecha(CDate(ad), False), False)
+                        Respuesta = InputBox("Fecha CADUCIDAD:", , If(IsDate(Respuesta), Format(DateValue(Respuesta).AddDays(+7), "d"), ""))
+                        If IsDate(Respuesta) Then
+                            sql = _Sesion.Db.SQL.ColocarCampoINSERT(sql, "FECHA_CADUCIDAD", _Sesion.Db.SQL.A_Fecha(CDate(Respuesta), False), False)
                         End If
                     End If
                 End If
@@ -450,15 +450,15 @@ Public Class FParte
     ''' the list reloads in every other case.
     ''' </summary>
     Private Sub BLote2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BLote2.Click
-        Dim Cd As String, Linea As String, Condicion As String, Matan As String, Desp As String
-        Dim FMatan As String, FDesp As String, cadu As String, sql As String
+        Dim Prefijo As String, Linea As String, Condicion As String, Matan As String, Desp As String
+        Dim FMatan As String, FDesp As String, Lote2 As String, sql As String
         Try
             Matan = LFMatanza.Text
             Desp = LFDespiece.Text
-            Cd = "116"
+            Prefijo = "116"
             If MsgBox("SE VA A RECALCULAR EL LOTE2, DE MANERA:  116/F_MATANZA/F_DESPIECE" & vbCrLf & "SOLO en las líneas seleccionadas", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                Cd = InputBox("PREFIJO:", , Cd)
-                If Cd = "" Then
+                Prefijo = InputBox("PREFIJO:", , Prefijo)
+                If Prefijo = "" Then
                     MsgBox("CANCELADO")
                     Exit Sub
                 End If
@@ -468,20 +468,20 @@ Public Class FParte
 
                     Condicion = "PARTE='" & Replace(Codigo, "'", "''") & "' AND LINEA=" & Linea
                     sql = "SELECT FECHA_SACRIFICIO,FECHA_DESPIECE FROM TB_PARTES_PT WHERE " & Condicion
-                    Dim vv() As Object = _Sesion.Db.DimeValorCampos(sql)
-                    If vv Is Nothing Then
+                    Dim Fechas() As Object = _Sesion.Db.DimeValorCampos(sql)
+                    If Fechas Is Nothing Then
                         MsgBox("no encontrado")
                     Else
                         ' A line's own dates win. When a line date is not a date, the header date
                         ' is used. Lines still missing either date keep their LOTE2.
-                        If IsDate(vv(0)) Then FMatan = Format(vv(0), "d") Else FMatan = Matan
-                        If IsDate(vv(1)) Then FDesp = Format(vv(1), "d") Else FDesp = Desp
+                        If IsDate(Fechas(0)) Then FMatan = Format(Fechas(0), "d") Else FMatan = Matan
+                        If IsDate(Fechas(1)) Then FDesp = Format(Fechas(1), "d") Else FDesp = Desp
                         If IsDate(FMatan) And IsDate(FDesp) Then
                             ' LOTE2 is the prefix, then the DiaJuliano values of matanza and
                             ' despiece, each padded to three digits. Prefix 116 with values 45 and
                             ' 47 gives "116/045/047".
-                            cadu = Cd & "/" & Format(SL.Datos.Fecha.DiaJuliano(DateValue(FMatan)), "000") & "/" & Format(SL.Datos.Fecha.DiaJuliano(DateValue(FDesp)), "000")
-                            sql = "UPDATE TB_PARTES_PT SET LOTE2='" & Replace(cadu, "'", "''") & "' WHERE " & Condicion
+                            Lote2 = Prefijo & "/" & Format(SL.Datos.Fecha.DiaJuliano(DateValue(FMatan)), "000") & "/" & Format(SL.Datos.Fecha.DiaJuliano(DateValue(FDesp)), "000")
+                            sql = "UPDATE TB_PARTES_PT SET LOTE2='" & Replace(Lote2, "'", "''") & "' WHERE " & Condicion
                             _Sesion.Db.EjecutarSql(sql, False)
                         End If
                     End If
@@ -572,20 +572,20 @@ Public Class FParte
 
     Private Sub LFCaducidad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LFCaducidad.Click
         Try
-            Dim cj As Date, despiece As Date, desp As Date
+            Dim caducidad As Date, matanza As Date, fileteado As Date
             Dim s As String = "", cadena As String
 
             cadena = InputBox("Fecha de caducidad:")
             If IsDate(cadena) Then
-                cj = DateValue(cadena)
+                caducidad = DateValue(cadena)
                 ' Only shows suggested dates counted back from the entered caducidad C: fileteado
                 ' C-7, matanza C-14, despiece C-11. Nothing is saved.
-                desp = DateAdd(DateInterval.Day, -7, cj)
-                despiece = DateAdd(DateInterval.Day, -7, desp)
-                s = s & vbCrLf & "Fecha matanza  :" & Format(despiece, "d")
-                s = s & vbCrLf & "Fecha despiece :" & Format(DateAdd(DateInterval.Day, 3, despiece), "d")
-                s = s & vbCrLf & "Fecha fileteado:" & Format(desp, "d")
-                s = s & vbCrLf & "Fecha caducidad:" & Format(cj, "d")
+                fileteado = DateAdd(DateInterval.Day, -7, caducidad)
+                matanza = DateAdd(DateInterval.Day, -7, fileteado)
+                s = s & vbCrLf & "Fecha matanza  :" & Format(matanza, "d")
+                s = s & vbCrLf & "Fecha despiece :" & Format(DateAdd(DateInterval.Day, 3, matanza), "d")
+                s = s & vbCrLf & "Fecha fileteado:" & Format(fileteado, "d")
+                s = s & vbCrLf & "Fecha caducidad:" & Format(caducidad, "d")
                 MsgBox(s)
             End If
         Catch ex As Exception
@@ -883,32 +883,32 @@ Public Class FParte
     Private Sub BCantidad_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BCantidad.Click
 
         Try
-            Dim sql As String, n As Integer, ss As String, s As String
+            Dim sql As String, n As Integer, FactorTxt As String, s As String
 
-            Dim sp As String = _ST.Core.SeparadorDecimal
+            Dim Separador As String = _ST.Core.SeparadorDecimal
             s = InputBox("Multiplicar volumen actual por: ", , "1")
             ' With a decimal separator other than ".", a dot typed without the local separator is
             ' read as the decimal point. With ",", "1.5" becomes "1,5" and parses as 1.5.
-            If sp <> "." Then
-                If InStr(s, sp) = 0 Then
-                    s = s.Replace(".", sp)
+            If Separador <> "." Then
+                If InStr(s, Separador) = 0 Then
+                    s = s.Replace(".", Separador)
                 End If
             End If
             If s = "" Then
                 DarMensaje("Cancelado")
             Else
-                ss = Format(s.A_Double, "")
+                FactorTxt = Format(s.A_Double, "")
                 ' A factor of zero needs explicit confirmation before it wipes the quantities.
-                If CDbl(ss) = 0 Then
+                If CDbl(FactorTxt) = 0 Then
                     If MsgBox("¿Desea multiplicar todo por cero?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
                 End If
 
                 ' Turns the parsed number back into SQL form. Any "." left is removed as a
                 ' grouping mark, then the local separator becomes ".", so 1,5 is sent as UDS*1.5.
-                s = Format(ss, "")
-                If sp <> "." Then
+                s = Format(FactorTxt, "")
+                If Separador <> "." Then
                     s = s.Replace(".", "")
-                    s = s.Replace(sp, ".")
+                    s = s.Replace(Separador, ".")
                 End If
 
                 sql = "UPDATE TB_PARTES_MP SET UDS=UDS*" & s & " WHERE PARTE='" & Replace(Codigo, "'", "''") & "'"
