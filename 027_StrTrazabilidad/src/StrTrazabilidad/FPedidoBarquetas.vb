@@ -187,19 +187,19 @@ Public Class FPedidoBarquetas
                 StrT.Datos.Terceros.Centros.ColocarNombre(TTipoCliente.Text, TCliente.Text, TCentro.Text, LCentro)
             End If
 
-            Dim NoEnd As Boolean = False
+            Dim CabeceraCompleta As Boolean = False
             If LTipoCliente.Text <> "" Then
                 If LCliente.Text <> "" Then
                     ' For company code "EC" the centre is not required to unlock line entry.
-                    If LCentro.Text <> "" Or _ST.Core.Sistema.Empresa.Codigo = "EC" Then NoEnd = True
+                    If LCentro.Text <> "" Or _ST.Core.Sistema.Empresa.Codigo = "EC" Then CabeceraCompleta = True
                 End If
             End If
 
             ' Line entry and the line list are enabled only when the header resolves. This is
             ' recalculated on every call, so clearing a code locks them again.
-            StrPanelEdicion.Enabled = NoEnd
-            StrPanelLineas.Enabled = NoEnd
-            Return NoEnd
+            StrPanelEdicion.Enabled = CabeceraCompleta
+            StrPanelLineas.Enabled = CabeceraCompleta
+            Return CabeceraCompleta
 
         Catch ex As Exception
             SW.Util.MostrarError(ex)
@@ -455,32 +455,32 @@ Public Class FPedidoBarquetas
             Cajas = 0
             Bandejas = 0
 
-            Dim BBbjs As Double = LNBarquetas.Text.A_Double
-            If BBbjs <> 0 Then
+            Dim BandejasCaja As Double = LNBarquetas.Text.A_Double
+            If BandejasCaja <> 0 Then
                 ' "BQ" means the customer orders in trays. Anything else, including an empty unit,
                 ' is taken as boxes.
                 Select Case LUd.Text
                     Case "BQ"
-                        Cajas = Math.Floor(Uds / BBbjs)
+                        Cajas = Math.Floor(Uds / BandejasCaja)
                         ' Whole boxes are kept in the integer part and leftover trays in the
                         ' tenths. For example, 25 trays at 12 per box gives floor 2 plus 1/10, so
                         ' 2.1.
-                        If Uds * BBbjs <> Cajas Then
-                            Cajas = Cajas + (Uds - (Cajas * BBbjs)) / 10
+                        If Uds * BandejasCaja <> Cajas Then
+                            Cajas = Cajas + (Uds - (Cajas * BandejasCaja)) / 10
                         End If
                         Bandejas = Uds
                     Case Else
                         ' For boxes, trays are boxes times trays per box. For example, 3 boxes at
                         ' 12 per box gives 36 trays.
                         Cajas = Uds
-                        Bandejas = Uds * BBbjs
+                        Bandejas = Uds * BandejasCaja
                 End Select
 
             Else
                 ' With no trays-per-box value, trays come out as zero and the line is still
                 ' returned as calculated after the warning.
                 Cajas = Uds
-                Bandejas = Uds * BBbjs
+                Bandejas = Uds * BandejasCaja
                 MsgBox("UDS POR CADA CAJA NO DEFINIDAS")
             End If
 

@@ -101,7 +101,7 @@ Public Class FRecepcionDesglose
     Private Function GrabarDatos() As Boolean
         Try
 
-            Dim DatosElem As String
+            Dim OrdenElem As String
             'buscaun elemento pendiente de rellenar  datos
             Dim ArtAct As String = Me.LArticulo_0.Text
             Dim ElemOrigen As String
@@ -109,7 +109,7 @@ Public Class FRecepcionDesglose
             DatosPendientes = " CodPedidoCompra=" + LPedido_0.Text.SQL_EntreComillas("'") _
                            & " AND COD_ARTICULO=" & ArtAct.SQL_EntreComillas("'") _
                            & " AND ID_INICIAL IS NULL "
-            DatosElem = " ORDER BY PESO_BRUTO-TARA DESC"
+            OrdenElem = " ORDER BY PESO_BRUTO-TARA DESC"
 
             ' The pending element for this order and article is looked up again here, with the
             ' filter and ordering used in LArticulo_0_TextChanged. "ID_INICIAL IS NULL" limits it
@@ -118,7 +118,7 @@ Public Class FRecepcionDesglose
             ' False, so the caller counts that pass as a failure.
             ElemOrigen = _Sesion.Db.DimeValorCampo("SELECT ID FROM ELEM_RECEPCION WHERE" _
                                                    & DatosPendientes _
-                                                   & DatosElem)
+                                                   & OrdenElem)
 
             If ElemOrigen <> "" Then
                 Dim IdResultante As String = ""
@@ -228,8 +228,8 @@ Public Class FRecepcionDesglose
                     End If
 
                     Elem.CargarDatos(IdResultante, "")
-                    Dim Etiquetadora As String = SW.Form.Control.Combo.CodigoSeleccionado(CoEtiqueta, "")
-                    Elem.SacarEtiqueta(__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Pieza, Etiquetadora, "", 0, "", Nothing, 0, False)
+                    Dim CodigoEtiqueta As String = SW.Form.Control.Combo.CodigoSeleccionado(CoEtiqueta, "")
+                    Elem.SacarEtiqueta(__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Pieza, CodigoEtiqueta, "", 0, "", Nothing, 0, False)
 
                     ' True is returned only after the update and the label call have run. Every
                     ' other path, including a caught exception, returns False.
@@ -324,8 +324,8 @@ Public Class FRecepcionDesglose
                         ' The weight is captured before the loop so it can be subtracted from the
                         ' list row afterwards.
                         Peso = Visor1.PesoNeto
-                        Dim TF As Integer = 0
-                        Dim TV As Integer = 0
+                        Dim Fallos As Integer = 0
+                        Dim Correctos As Integer = 0
 
                         ' Each pass calls GrabarDatos, which splits again from whichever pending
                         ' element is heaviest at that point. Every pass reuses the same visor
@@ -333,22 +333,22 @@ Public Class FRecepcionDesglose
                         For f As Integer = 1 To N
                             If GrabarDatos() Then
                                 Util.DarMensaje("OK")
-                                TV += 1
+                                Correctos += 1
                             Else
-                                TF += 1
+                                Fallos += 1
                             End If
                         Next
 
-                        If TF > 0 Then
+                        If Fallos > 0 Then
                             Util.DarMensaje("¡¡¡¡Fallo!!!!")
                         Else
-                            If TV > 1 Then Util.DarMensaje("TOTAL: " & TV)
+                            If Correctos > 1 Then Util.DarMensaje("TOTAL: " & Correctos)
                             ' The list row is adjusted only when no pass failed. SubItems(2) is
                             ' the "Peso neto" column added third in EncabezamientosLV. Example:
                             ' 25,000 shown and 4,500 saved leaves 20,500.
                             If Not LV.FocusedItem Is Nothing Then
                                 LV.FocusedItem.SubItems(2).Text = Format(
-                                    LV.FocusedItem.SubItems(2).Text.A_Double - Peso * TV,
+                                    LV.FocusedItem.SubItems(2).Text.A_Double - Peso * Correctos,
                                                                      _ST.Core.FormatoPeso)
                             End If
                         End If
@@ -504,7 +504,7 @@ Public Class FRecepcionDesglose
         Try
 
             Dim ArtAct As String = Me.LArticulo_0.Text
-            Dim DatosElem As String
+            Dim OrdenElem As String
             If ArtAct <> "" Then
 
                 Dim ElemOrigen As String
@@ -512,13 +512,13 @@ Public Class FRecepcionDesglose
                 DatosPendientes = " CodPedidoCompra=" & Me.LPedido_0.Text.SQL_EntreComillas("'") _
                                & " AND COD_ARTICULO=" & ArtAct.SQL_EntreComillas("'") _
                                & " AND ID_INICIAL IS NULL "
-                DatosElem = " ORDER BY PESO_BRUTO-TARA DESC"
+                OrdenElem = " ORDER BY PESO_BRUTO-TARA DESC"
 
                 ' Same query as in GrabarDatos. It primes the visor with the logistics of the
                 ' element that a save would split, so the two must stay in step.
                 ElemOrigen = _Sesion.Db.DimeValorCampo("SELECT ID FROM ELEM_RECEPCION WHERE" _
                                                        & DatosPendientes _
-                                                       & DatosElem)
+                                                       & OrdenElem)
 
                 If ElemOrigen <> "" Then
 

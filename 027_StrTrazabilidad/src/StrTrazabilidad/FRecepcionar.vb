@@ -277,10 +277,10 @@ Friend Class FRecepcionar
                             _fechaProd = valores(8).ToString
                             _fechaCad = valores(9).ToString
 
-                            Dim cd As String
-                            cd = valores(10).ToString.ToUpper
+                            Dim EstadoM As String
+                            EstadoM = valores(10).ToString.ToUpper
                             ' Any other value leaves the current state choice as it is.
-                            Select Case cd
+                            Select Case EstadoM
                                 Case "F"
                                     RaFresco.Checked = True
                                 Case "C"
@@ -394,17 +394,17 @@ Friend Class FRecepcionar
                         sqlAlb = "UPDATE " & StrT.Doc.AlbC.Tabla & " SET REF_TERCERO=" & _Sesion.Db.SQL.PonComillas(TReferencia.Text)
                         sqlAlb = sqlAlb & ",DESPIECE_PARTE=" & _Sesion.Db.SQL.PonComillas(TParte.Text)
 
-                        Dim cd As String
-                        cd = ""
+                        Dim EstadoM As String
+                        EstadoM = ""
 
-                        ' RaOtros leaves cd empty, so "other" is stored as an empty ESTADOM.
+                        ' RaOtros leaves EstadoM empty, so "other" is stored as an empty ESTADOM.
                         If RaFresco.Checked Then
-                            cd = "F"
+                            EstadoM = "F"
                         ElseIf RaCongelado.Checked Then
-                            cd = "C"
+                            EstadoM = "C"
                         End If
 
-                        sqlAlb = sqlAlb & ",ESTADOM=" & _Sesion.Db.SQL.PonComillas(cd)
+                        sqlAlb = sqlAlb & ",ESTADOM=" & _Sesion.Db.SQL.PonComillas(EstadoM)
 
                         sqlAlb = sqlAlb & ",TERCERO_INTERNO=" & _Sesion.Db.SQL.PonComillas(LClienteInterno.Text)
                         sqlAlb = sqlAlb & ",DEP_ORIGEN=" & _Sesion.Db.SQL.PonComillas(LDepositoOrigen.Text)
@@ -419,7 +419,7 @@ Friend Class FRecepcionar
                             fPesaje = New FOpPesaje(FOpPesaje.TiposOperacion.Recepcion)
                             ' nuevoPedido tells the weighing screen that the order was created in
                             ' this wizard.
-                            fPesaje.Recepcionar(cod, SW.Form.Control.Combo.CodigoSeleccionado(CoUbica), nuevoPedido, CoPartida.Text, _paisOri, _paisCri, _paisMat, _nrsMat, _paisDes, _nrsDes, _fechaProd, _fechaCad, _loteProd, cd)
+                            fPesaje.Recepcionar(cod, SW.Form.Control.Combo.CodigoSeleccionado(CoUbica), nuevoPedido, CoPartida.Text, _paisOri, _paisCri, _paisMat, _nrsMat, _paisDes, _nrsDes, _fechaProd, _fechaCad, _loteProd, EstadoM)
 
                             Me.Close()
                         Else

@@ -246,8 +246,8 @@ Public Class FReclasificacion
             sql += ",DestinoClasificador=" + canalClas.ToString
             sql += " WHERE ID=" + _Sesion.Db.SQL.PonComillas(LId.Text)
             _Sesion.Db.EjecutarSql(sql, False)
-            Dim etiquetadora As String = _ST.Core.Utilidades.Etiquetado.EtiquetaPorDefecto(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Recepcion, Nothing)
-            _ST.Core.Empresa.ProduccionElementos.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Recepcion, LId.Text, etiquetadora, "", Nothing)
+            Dim etiqueta As String = _ST.Core.Utilidades.Etiquetado.EtiquetaPorDefecto(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Recepcion, Nothing)
+            _ST.Core.Empresa.ProduccionElementos.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Recepcion, LId.Text, etiqueta, "", Nothing)
             VaciarId()
             TId.Focus()
             ' An ID entered through the input box reopens that box for the next ID, so keyed-in

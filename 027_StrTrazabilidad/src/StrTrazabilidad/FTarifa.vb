@@ -63,12 +63,12 @@ Public Class FTarifa
                 Sql = "SELECT * FROM TB_TARIFAS WHERE EMPRESA=" & _
                          _Sesion.Db.SQL.PonComillas(z_Empresa) & _
                          " AND TARIFA=" & _Sesion.Db.SQL.PonComillas(z_Tarifa)
-                Dim TAccesoronen As DataTable = _Sesion.Db.DataTable(Sql)
-                If (TAccesoronen Is Nothing) Then
+                Dim TablaTarifa As DataTable = _Sesion.Db.DataTable(Sql)
+                If (TablaTarifa Is Nothing) Then
                     MsgBox(z_Empresa & " TARIFA:" & z_Tarifa & " NO ENCONTRADA")
                     Me.Close()
                 Else
-                    Dim oRow As DataRow = TAccesoronen.Rows(0)
+                    Dim oRow As DataRow = TablaTarifa.Rows(0)
                     _FormDatos = New __XtraForm.__Datos(Me, "", oRow, LCampo)
                     Return True
                 End If

@@ -91,7 +91,7 @@ Public Class FTarifasIncrementos
                     MsgBox("No hay registros que cambiar")
                     Exit Sub
                 End If
-                Dim iTodo As Integer = 0
+                Dim iActualizados As Integer = 0
                 For Each dr As DataRow In dt.Rows
                     Dim sTarifa1 As String = dr(0).ToString
                     Dim sArticulo1 As String = dr(1).ToString
@@ -128,10 +128,10 @@ Public Class FTarifasIncrementos
                         ' The old line is closed on the effective date only after NuevaLinea
                         ' returns a positive result. It is matched by company, price list, item
                         ' and ORDEN, so the ORDEN read from the row must identify that one line.
-                        If _Sesion.Db.EjecutarSql("UPDATE TB_TARIFA_LIN SET FECHA_BAJA=" & _Sesion.db.SQl.A_Fecha(dtFecha, False) & " WHERE EMPRESA=" & _Sesion.Db.SQL.PonComillas(_ST.Core.Sistema.Empresa.Codigo) & " AND TARIFA=" & _Sesion.Db.SQL.PonComillas(sTarifa1) & " AND ARTICULO=" & _Sesion.Db.SQL.PonComillas(sArticulo1) & " AND ORDEN=" & iOrden, False) Then iTodo += 1
+                        If _Sesion.Db.EjecutarSql("UPDATE TB_TARIFA_LIN SET FECHA_BAJA=" & _Sesion.db.SQl.A_Fecha(dtFecha, False) & " WHERE EMPRESA=" & _Sesion.Db.SQL.PonComillas(_ST.Core.Sistema.Empresa.Codigo) & " AND TARIFA=" & _Sesion.Db.SQL.PonComillas(sTarifa1) & " AND ARTICULO=" & _Sesion.Db.SQL.PonComillas(sArticulo1) & " AND ORDEN=" & iOrden, False) Then iActualizados += 1
                     End If
                 Next
-                MsgBox(iTodo & " PRECIOS ACTUALIZADOS")
+                MsgBox(iActualizados & " PRECIOS ACTUALIZADOS")
             Else
                 MsgBox("DATOS INSUFICIENTES. Indique artículos y tarifas a cambiar")
             End If

@@ -247,7 +247,7 @@ Public Class FTemporizador
                     TieneFCadCong = True
                 End If
 
-                Dim uVJ2 As String = _ST.Core.ParametroConfiguracion("UbicacionVideojet")
+                Dim UbicacionVJ As String = _ST.Core.ParametroConfiguracion("UbicacionVideojet")
                 'Grabando
                 'Generar un nuevo registro de elemento
                 Dim PesoU As Decimal = PesoB - PesoN
@@ -261,8 +261,8 @@ Public Class FTemporizador
                     End If
                 End If
                 Dim E2 As New Elemento
-                Dim Loguis As __Logistica = __Logistica.__NuevaLogistica(_ST.Core, __Core.__Empresa.__ProduccionElementos.tiposOrigen.Transformacion, Art, PesoU, PesoN, NBultos)
-                E2.AsignarDatosBasicos(Loguis, Est, "Transformacion", "Almacen", Fecha, Fecha, Lote.ToString, uVJ2, Lote.ToString, "", "", 0, 0, "", Lote.ToString, "", "", False)
+                Dim Logistica As __Logistica = __Logistica.__NuevaLogistica(_ST.Core, __Core.__Empresa.__ProduccionElementos.tiposOrigen.Transformacion, Art, PesoU, PesoN, NBultos)
+                E2.AsignarDatosBasicos(Logistica, Est, "Transformacion", "Almacen", Fecha, Fecha, Lote.ToString, UbicacionVJ, Lote.ToString, "", "", 0, 0, "", Lote.ToString, "", "", False)
                 If TieneFCad Then
                     E2.FechaCaducidad = Format(FCad, "d")
                 End If
@@ -270,7 +270,7 @@ Public Class FTemporizador
                     E2.FechaCaducidadCong = Format(FCadCong, "d")
                 End If
                 E2.SeriePrOrigen = SNS
-                E2.Ubicacion = uVJ2
+                E2.Ubicacion = UbicacionVJ
 
                 ' Id is replaced by the value GrabarNuevo returns, and both updates below use it.
                 Id = E2.GrabarNuevo(Id, "ELEM_RECEPCION")
@@ -482,18 +482,18 @@ Public Class FTemporizador
         End Try
 
     End Function
-    Dim EnCico As Boolean
+    Dim EnCiclo As Boolean
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Try
-            If EnCico Then
+            If EnCiclo Then
                 Exit Sub
             End If
-            EnCico = True
+            EnCiclo = True
             EjecutarCiclo()
         Catch ex As Exception
             NuevoLog(ex.ToString, True)
         Finally
-            EnCico = False
+            EnCiclo = False
         End Try
     End Sub
 

@@ -32,9 +32,9 @@ Class FTpvArticuloNuevo
 
     Private Sub BPrecioPVP_Click(sender As Object, e As EventArgs) Handles BPrecioPVP.Click
         Try
-            Dim A As String
-            A = TPrecioPvp.Text
-            If SW.Util.StrInputBox("Precio PVP", A, True) = True Then TPrecioPvp.Text = A
+            Dim Precio As String
+            Precio = TPrecioPvp.Text
+            If SW.Util.StrInputBox("Precio PVP", Precio, True) = True Then TPrecioPvp.Text = Precio
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try
@@ -130,43 +130,43 @@ Class FTpvArticuloNuevo
                 Return
             End If
             Dim Sql As String
-            Dim NumFactura = ""
+            Dim CodArticulo = ""
             ' LIKE 'T______' matches T plus exactly six characters, so all candidates have the
             ' same length and the descending text order puts the highest code first. Only this
             ' customer type's codes are read.
             Sql = "SELECT COD_ARTICULO FROM ARTICULOS WHERE COD_ARTICULO LIKE 'T______' AND TIPO_TERCERO='" & Replace(TTipoTercero.Text, "'", "''") & "' ORDER BY COD_ARTICULO DESC"
-            NumFactura = _Sesion.Db.DimeValorCampo(Sql)
+            CodArticulo = _Sesion.Db.DimeValorCampo(Sql)
             ' With no previous code the sequence starts from T000000, so the first increment gives
             ' the first real code.
-            If NumFactura = "" Then NumFactura = "T000000"
-            NumFactura = NumFactura.STR_IncrementaCodigo
+            If CodArticulo = "" Then CodArticulo = "T000000"
+            CodArticulo = CodArticulo.STR_IncrementaCodigo
 
             Dim I As Integer
             ' Skips codes that already exist, such as ones held under another customer type. After
             ' 1000 tries the search stops and the last code produced is used.
             For I = 1 To 1000
-                If ModGlobal._ST.Core.Empresa.Articulos.Existe(NumFactura) Then
-                    NumFactura = NumFactura.STR_IncrementaCodigo
+                If ModGlobal._ST.Core.Empresa.Articulos.Existe(CodArticulo) Then
+                    CodArticulo = CodArticulo.STR_IncrementaCodigo
                 Else
                     Exit For
                 End If
             Next
 
             Sql = "INSERT INTO ARTICULOS () VALUES ()"
-            Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "COD_ARTICULO", NumFactura)
+            Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "COD_ARTICULO", CodArticulo)
             Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "NOMBRE", TNombre.Text)
             Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "FAMILIA", TFamilia.Text)
             Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "TIPO_TERCERO", TTipoTercero.Text)
             Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "COD_EAN", TEanFabricante.Text)
             Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "ETI_EAN_PRE_IMPORTE", TEanImporte.Text)
             Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "PRECIO_PVP", _Sesion.Db.SQL.A_Numero(TPrecioPvp.Text.A_Double), False)
-            Dim Temp = CoIva.Text
-            Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "TipoIvaVenta", VCad(Temp))
+            Dim CodigoIva = CoIva.Text
+            Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "TipoIvaVenta", VCad(CodigoIva))
             LInfo.Text = "GRABANDO..."
             ' Forces the label to repaint before the save runs on the UI thread.
             LInfo.Refresh()
             If _Sesion.Db.EjecutarSql(Sql) Then
-                LInfo.Text = "GRABADO " & NumFactura
+                LInfo.Text = "GRABADO " & CodArticulo
                 Permitir(True)
                 TEan.Text = ""
             Else

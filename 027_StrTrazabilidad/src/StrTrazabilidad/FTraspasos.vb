@@ -71,13 +71,13 @@ Public Class FTraspasos
             Dim sSQL$ = "SELECT VARIABLE1,VARIABLE2,VARIABLE3,VARIABLE4,VARIABLE5 FROM TB_TRASPASOS WHERE CODIGO='" & Replace(CodTraspaso, "'", "''") & "'"
             Dim R = _Sesion.Db.DimeValorCampos(sSQL)
             If R IsNot Nothing Then
-                For Each xx In R
+                For Each ValorDef In R
                     Nv += 1
-                    Dim X$ = xx.ToString
+                    Dim Definicion$ = ValorDef.ToString
                     ' Only variables with a non-empty definition are asked for, and the definition
                     ' text is used as the prompt.
-                    If X <> "" Then
-                        Var(Nv) = InputBox("Variable " & Nv & ":" & X)
+                    If Definicion <> "" Then
+                        Var(Nv) = InputBox("Variable " & Nv & ":" & Definicion)
                     End If
                 Next
                 If Me.EjecutarTraspaso(TTraspaso.Text, Var(1), Var(2), Var(3), Var(4), Var(5)) Then
