@@ -433,21 +433,21 @@ Friend Class __MrpLin
                                 ByVal fechaMov As Date, ByVal documento As String, ByVal codTercero As String,
                                 Optional ByVal observacion As String = "") As Boolean
 
-        Dim nuevoA As Boolean = False
+        Dim lineaOK As Boolean = False
 
         If Me.Existe(CStr(id) & "," & codArt) Then
-            nuevoA = True
+            lineaOK = True
         Else
             ' Only the stock source passes StockInicial and unit into the new line.
             If tipoMov = __MrpMov.tiposMov.Stock Then
-                If NuevoArticulo(id, codArt, cantidad, ud) Then nuevoA = True
+                If NuevoArticulo(id, codArt, cantidad, ud) Then lineaOK = True
             Else
-                If NuevoArticulo(id, codArt) Then nuevoA = True
+                If NuevoArticulo(id, codArt) Then lineaOK = True
             End If
 
         End If
 
-        If nuevoA Then
+        If lineaOK Then
             ' A movement is written only for stock with a non-zero quantity. Zero stock leaves the
             ' line without a movement.
             If cantidad <> 0 AndAlso tipoMov = __MrpMov.tiposMov.Stock Then
@@ -456,7 +456,7 @@ Friend Class __MrpLin
                 End If
             End If
         End If
-        Return nuevoA
+        Return lineaOK
     End Function
 
     Private Function NuevoArticulo(ByVal id As Integer, ByVal CodArticulo As String,

@@ -94,7 +94,7 @@ Module ModExportacionTexto
                         For Each Fila As DataRow In dt1.Rows
                             Longitudes = dr(6).ToString() : Alineaciones = dr(7).ToString()
                             Formato = dr(10).ToString()
-                            Dim linea As String = "", kk As Boolean = False
+                            Dim linea As String = "", HayError As Boolean = False
                             For ncmp = ncamposindice To Fila.Table.Columns.Count - 1
                                 Dim FormatoCampo As String = SL.Datos.VCad(Formato, ";")
                                 Dim Longitud As String = SL.Datos.VCad(Longitudes, ";")
@@ -119,7 +119,7 @@ Module ModExportacionTexto
                                     If Len(Valor) > Longitud.A_Double() Then
                                         If Alin.A_Double() = 1 Then
                                             MsgBox("ERROR EXPORTANDO " & Valor)
-                                            kk = True
+                                            HayError = True
                                         Else
                                             Valor = Microsoft.VisualBasic.Left(Valor, Longitud.A_Integer())
                                         End If
@@ -132,7 +132,7 @@ Module ModExportacionTexto
                                     linea = linea & SepCmp
                                 End If
                             Next
-                            If Not kk Then
+                            If Not HayError Then
                                 PrintLine(NumArchivo, linea)
                                 Dim w As String = ""
                                 If AccOk <> "" Or Subseccion <> "" Then
@@ -147,15 +147,15 @@ Module ModExportacionTexto
                                 End If
                                 If Subseccion <> "" Then
                                     Formato = ""
-                                    kk = Not ExportarAArchivoTexto(Formato, w, Subseccion, NumArchivo)
+                                    HayError = Not ExportarAArchivoTexto(Formato, w, Subseccion, NumArchivo)
                                 End If
-                                If AccOk <> "" And Not kk Then
+                                If AccOk <> "" And Not HayError Then
                                     If _Sesion.Db.EjecutarSql(AccOk & " WHERE " & w) <> 0 Then
                                         NumTotal += 1
                                     Else
                                         MsgBox("Fallo ejecutando: " & AccOk & " WHERE " & w)
                                     End If
-                                ElseIf Not kk Then
+                                ElseIf Not HayError Then
                                     NumTotal += 1
                                 End If
                             End If

@@ -12,10 +12,10 @@ Module ModFunciones
         If dr Is Nothing Then Return 0
         Dim Dt As DataTable = dr.Table
         If Dt Is Nothing Then Return 0
-        Dim Dim_An As Integer = Dt.Columns.Count
-        If Dim_An = 0 Then Return 0
-        Dim CV(Dim_An - 1) As SL.__DB.CampoValor
-        For n As Integer = 0 To Dim_An - 1
+        Dim NumColumnas As Integer = Dt.Columns.Count
+        If NumColumnas = 0 Then Return 0
+        Dim CV(NumColumnas - 1) As SL.__DB.CampoValor
+        For n As Integer = 0 To NumColumnas - 1
             CV(n).Campo = Dt.Columns(n).ColumnName
             CV(n).Valor = dr(n)
         Next
@@ -682,12 +682,12 @@ Module ModFunciones
     ''' </summary>
     Public Function DimeDC_Nif(ByRef Numero As Long) As String
         Try
-            Dim Mod_Renamed As Integer
+            Dim Posicion As Integer
             Dim Letra As String
 
-            Mod_Renamed = CInt(Numero Mod 23)
-            Mod_Renamed = Mod_Renamed + 1
-            Letra = Mid("TRWAGMYFPDXBNJZSQVHLCKE", Mod_Renamed, 1)
+            Posicion = CInt(Numero Mod 23)
+            Posicion = Posicion + 1
+            Letra = Mid("TRWAGMYFPDXBNJZSQVHLCKE", Posicion, 1)
 
             Return Letra
 

@@ -56,14 +56,14 @@ Module ModKJ
         Dim EncontradoUltimo As Boolean = False
         If ResourceActualUtilizado = "" Then EncontradoUltimo = True
         Dim Cads() As String = Resources.Split(";")
-        Dim Prv As Boolean = False
-        Dim PrvVal As String = ""
+        Dim HayPrimero As Boolean = False
+        Dim Primero As String = ""
         For Each Cad As String In Cads
             Cad = Cad.Trim
             If Cad <> "" Then
-                If Not Prv Then
-                    PrvVal = Cad
-                    Prv = True
+                If Not HayPrimero Then
+                    Primero = Cad
+                    HayPrimero = True
                 End If
                 If EncontradoUltimo Then
                     ResourceActualUtilizado = Cad
@@ -75,9 +75,9 @@ Module ModKJ
         Next
         ' Reached when the last used entry was the final one (or is not in the list), so the
         ' rotation wraps to the first entry.
-        If Prv Then
-            ResourceActualUtilizado = PrvVal
-            Return PrvVal
+        If HayPrimero Then
+            ResourceActualUtilizado = Primero
+            Return Primero
         End If
         Return ""
 
@@ -336,7 +336,7 @@ Class __Depositos
 
     Public Sub New(ByVal Conexion As NorsaNia.__Conexion, ByVal Clientes As NorsaNia.__Maestro, TiposTercero As NorsaNia.__Maestro, Centros As NorsaNia.__Maestro, Articulos As NorsaNia.__Maestro)
 
-        Dim DatosMaestor_DD As NorsaNia.__Maestro.EstructuraDatosMaestros = NorsaNia.__Maestro.Crear_DD("TB_DEPO_CAB", "DC", "", "COD_DEPO", "", "Usuario", "Fecha_Crea", "", "", "", "", "Observacion", True, 22)
+        Dim DatosMaestro_DD As NorsaNia.__Maestro.EstructuraDatosMaestros = NorsaNia.__Maestro.Crear_DD("TB_DEPO_CAB", "DC", "", "COD_DEPO", "", "Usuario", "Fecha_Crea", "", "", "", "", "Observacion", True, 22)
         Dim DatosCab_Documentos As NorsaNia.__Documento.EstructuraDatosCab = NorsaNia.__Documento.Crear_DCab("FECHA", TiposTercero, "TIPO_TERCERO", Clientes, "COD_TERCERO", Centros, "COD_CENTRO",
                                 "REF_TERCERO", "EMPRESA", "DELEGACION", "EJERCICIO", "SERIE", "NUMERO", _ST.Core.Sistema.Empresa.Codigo, _ST.Core.Sistema.Empresa.Delegacion, StrT.Doc.Depo.DimeElementoConfiguracion("AlbVEntradaSerie"))
 
@@ -344,7 +344,7 @@ Class __Depositos
         Dim DatosDetalle_Documentos As NorsaNia.__Documento.__Lineas.EstructuraDatosLin = NorsaNia.__Documento.__Lineas.Crear_DLin("TB_DEPO_LIN", "DCL", "", "COD_DEPO,NUM_LINEA", "", "COD_DEPO", "NUM_LINEA", "NUM_LINEA",
                                                      "COD_ARTICULO", Articulos, "CONCEPTO", "DESCRIPCION", "", "PRECIO", "VALOR_DIV", "", "", "", "",
                                                      "", "", "", Camposdet, "", "UDS", "KGS", "TIPO_PRECIO", "OBSERVACION")
-        Me._DepCli = New __DepCli(Conexion, DatosMaestor_DD, DatosCab_Documentos, DatosDetalle_Documentos)
+        Me._DepCli = New __DepCli(Conexion, DatosMaestro_DD, DatosCab_Documentos, DatosDetalle_Documentos)
         Me._DepProcesos = New __DepProcesos(Conexion)
 
     End Sub

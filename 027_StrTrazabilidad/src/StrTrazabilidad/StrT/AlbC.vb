@@ -32,15 +32,15 @@ Partial Public Class Doc
         Public Shared Function EnviarPorEmail(codPedidos() As String, tipoDoc As String) As Boolean
             Try
                 Dim FormatoDoc As String
-                Dim TipoDocFrima As Firma.TiposDoc
+                Dim TipoDocFirma As Firma.TiposDoc
                 ' tipoDoc also prefixes configuration keys (RutaCarpetaPdf, EmailSinFirma,
                 ' Mail..._Archivo). A new type needs all of them.
                 Select Case tipoDoc
                     Case "PedC"
-                        TipoDocFrima = Firma.TiposDoc.PedC
+                        TipoDocFirma = Firma.TiposDoc.PedC
                         FormatoDoc = _ST.Core.ParametroConfiguracion("AlbCFmtOrdenCompra")
                     Case "AlbC" 'Albaranes de compra
-                        TipoDocFrima = Firma.TiposDoc.AlbC
+                        TipoDocFirma = Firma.TiposDoc.AlbC
                         FormatoDoc = _ST.Core.ParametroConfiguracion("AlbCFmtEmail")
                     Case Else
                         MsgBox("Tipo de documento incorrecto;: " & tipoDoc)
@@ -96,7 +96,7 @@ Partial Public Class Doc
                                         ' empty and PerfilesFirmasPendientes comes back non-empty.
                                         ' A non-empty result lists profiles still to sign. Both
                                         ' empty is taken as never signed or approved.
-                                        Dim resFirmas = Firma.FirmasPendientes(TipoDocFrima, codPedido, PerfilesFirmasPendientes, NumFirmasTotal)
+                                        Dim resFirmas = Firma.FirmasPendientes(TipoDocFirma, codPedido, PerfilesFirmasPendientes, NumFirmasTotal)
                                         If resFirmas <> "" Then
                                             log.NuevaLinea("El documento " & codPedido & " tiene firmas pendientes del perfil: " & resFirmas)
                                         Else

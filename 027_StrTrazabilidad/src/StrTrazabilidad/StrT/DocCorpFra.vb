@@ -138,9 +138,9 @@ Partial Public Class Doc
                     LInfo.Text = "Datos.tercero"
                     LInfo.Refresh()
                 End If
-                Dim D5Error As String = ""
+                Dim AlarmaFra As String = ""
 
-                ModFunciones.DimeDatosTercero(EsCompra, Tercero, RazonSocial, "", "", "", Representante, FormaPago, "", "", "", "", "", "", "", Nif, False, Nc_Tercero, "", "", "", "", "", Divisa, "", "", False, p_Irpf, CodCooperativa, "", "", "", "", "", "", "", D5Error, Simplificada)
+                ModFunciones.DimeDatosTercero(EsCompra, Tercero, RazonSocial, "", "", "", Representante, FormaPago, "", "", "", "", "", "", "", Nif, False, Nc_Tercero, "", "", "", "", "", Divisa, "", "", False, p_Irpf, CodCooperativa, "", "", "", "", "", "", "", AlarmaFra, Simplificada)
                 ' With ForzarIrpf the caller's rate wins. Otherwise the party's rate is handed
                 ' back through RespTipoIrpf.
                 If ForzarIrpf Then
@@ -149,7 +149,7 @@ Partial Public Class Doc
                     RespTipoIrpf = p_Irpf
                 End If
 
-                If D5Error <> "" Then MsgBox(D5Error, , "Alarma nueva factura de " & Tercero)
+                If AlarmaFra <> "" Then MsgBox(AlarmaFra, , "Alarma nueva factura de " & Tercero)
 
                 'Que no haga caso de retención para clientes
                 If (Origen = "M" Or Origen = "Q") And Not EsCompra Then
@@ -306,7 +306,7 @@ Partial Public Class Doc
                 Else
                     Campos &= ",SERIE_FRAV"
                 End If
-                Dim serieted As String = ""
+                Dim serieTercero As String = ""
 
                 Dim Dr0() As Object = ST.Core.Empresa.Centros.DimeDatosTerceroC(TipoTercero, Tercero, Centro, "", "", Campos)
                 If Dr0 IsNot Nothing Then
@@ -326,17 +326,17 @@ Partial Public Class Doc
                     Nc_Tercero = Dr0(3).ToString
                     NC_Centro = Dr0(4).ToString
                     NC_Seccion = Dr0(5).ToString
-                    serieted = Dr0(6).ToString
+                    serieTercero = Dr0(6).ToString
 
                 End If
 
                 If EsRectificativa Then
-                    Dim strieect As String = ST.Core.ParametroConfiguracion("FraVSerieRectificat")
-                    If strieect = "" Then
+                    Dim serieRectificativa As String = ST.Core.ParametroConfiguracion("FraVSerieRectificat")
+                    If serieRectificativa = "" Then
                         ' "", "{}" and "." all mean no series was chosen.
                         If Serie = "" Or Serie = "{}" Or Serie = "." Then Serie = ""
                     Else
-                        Serie = strieect
+                        Serie = serieRectificativa
 
                     End If
                 Else
@@ -346,7 +346,7 @@ Partial Public Class Doc
                         Serie = ""
                         ' Series lookup order: party or branch, then party type, then the
                         ' FraVentasSerie setting.
-                        Serie = serieted
+                        Serie = serieTercero
 
                         '... La buscamos a nivel de tipo solicitante
                         If Serie = "" Then

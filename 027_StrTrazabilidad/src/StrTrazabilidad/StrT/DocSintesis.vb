@@ -180,9 +180,9 @@ Namespace StrTrazabilidad.StrT
 
 				' Only OfeC and OfeV produce a condition. For any other type this returns "",
 				' nothing is printed and the result is False. Example: IdDoc 12 gives "C.Id=12".
-				Dim comando = DimeCondicionId(TipoDoc, IdDoc, "C")
+				Dim condicion = DimeCondicionId(TipoDoc, IdDoc, "C")
 
-				If Not comando = "" Then
+				If Not condicion = "" Then
 
 					' Completamos el formato predeterminado en función del tipo de documento
 					If Formato = "" Then
@@ -204,7 +204,7 @@ Namespace StrTrazabilidad.StrT
 					End If
 
 					Conf.Formato = Formato
-					If _ST.Core.Herramientas.StrInformes.ImprimirInformeDX(Conf, comando, #1/1/1900#, False, Nothing, Nothing) Then
+					If _ST.Core.Herramientas.StrInformes.ImprimirInformeDX(Conf, condicion, #1/1/1900#, False, Nothing, Nothing) Then
 						' Incrementamos el contador de impresiones
 						If Not Conf.VistaPrevia Then
 							Dim Sql = "UPDATE " & DimeTabla(TipoDoc, "C") & " SET NumImpresiones=COALESCE(NumImpresiones,0)+1 WHERE " & DimeCondicionId(TipoDoc, IdDoc, "")
@@ -266,8 +266,8 @@ Namespace StrTrazabilidad.StrT
 					Exit Function
 				End If
 
-				Dim Comando = DimeCondicionId("")
-				If Comando = "" Then
+				Dim Condicion = DimeCondicionId("")
+				If Condicion = "" Then
 					MsgBox("No existe la condición para el ID actual")
 					Exit Function
 				End If
@@ -289,7 +289,7 @@ Namespace StrTrazabilidad.StrT
 						Sql = Sql & Campo & "=" & Valor
 					End If
 				Next n
-				Sql = Sql & " WHERE " & Comando
+				Sql = Sql & " WHERE " & Condicion
 
 				Dim NumAfectadas = _Sesion.Db.EjecutarSql(Sql, False)
 
