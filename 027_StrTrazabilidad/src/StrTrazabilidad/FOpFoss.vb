@@ -547,8 +547,7 @@ Public Class FOpFoss
 
     Private Function PreguntaResetear() As Boolean
         Try
-            Dim Resetear = (MsgBox("¿Desea resetear los contadores?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes)
-            If Resetear Then
+            If MsgBox("¿Desea resetear los contadores?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' Only the on-screen counters are reset. The remembered lote, last Id and SSCC
                 ' keep their values.
                 ResetearContadores()

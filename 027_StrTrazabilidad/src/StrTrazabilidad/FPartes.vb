@@ -94,13 +94,11 @@ Public Class FPartes
     End Function
 
     Private Function DimeOrden() As String
-        Dim Campos As String
         Try
             ' With no sort chosen, PARTE is the main key. FECHA and LOTE break ties so the order
             ' stays stable.
             If Orden = "" Then Orden = "PARTE"
-            Campos = Orden & ",FECHA,LOTE"
-            Return " ORDER BY " & Campos
+            Return " ORDER BY " & Orden & ",FECHA,LOTE"
         Catch ex As Exception
             Call Util.MostrarError(ex)
             Return ""

@@ -694,9 +694,7 @@ Friend Class FRecepcionar
 
     Private Sub BDepositoOrigen_Click(sender As Object, e As EventArgs) Handles BDepositoOrigen.Click
         Try
-            Dim no As String
-            no = _ST.Core.Utilidades.Seleccionar(Nothing, "SELECT DEPOSITO,DESCRIPCION FROM TB_COMPRAS_DEP ORDER BY DEPOSITO", "Dep.origen", True, LDepositoOrigenNombre)
-            LDepositoOrigen.Text = no
+            LDepositoOrigen.Text = _ST.Core.Utilidades.Seleccionar(Nothing, "SELECT DEPOSITO,DESCRIPCION FROM TB_COMPRAS_DEP ORDER BY DEPOSITO", "Dep.origen", True, LDepositoOrigenNombre)
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try

@@ -379,8 +379,7 @@ Friend Class __MrpLin
         If barraProgreso IsNot Nothing Then
             barraProgreso.EditValue = 0
             ' The caption is the text after the first " FROM ", which is the source table name.
-            Dim extraido As String = sqlArticulos.STR_TextoEntreTexto(" FROM ", " ")
-            barraProgreso.Caption = extraido
+            barraProgreso.Caption = sqlArticulos.STR_TextoEntreTexto(" FROM ", " ")
             Dim barraLleno As RepositoryItemProgressBar = barraProgreso.Edit
             barraLleno.PercentView = True
             barraLleno.Maximum = tabla.Rows.Count

@@ -32,8 +32,7 @@ Module ModCombos
             End If
             Dim Sql As String = "SELECT " & cmp & ",Descripcion FROM " & _Sesion.Db.SQL.ColocarPrefijoTabla("TbEtapas")
             Sql &= " ORDER BY Orden,Etapa"
-            Dim rslt As Boolean = _Sesion.Db.Combo_Rellenar(Sql, ComboEtapas, 12)
-            Return rslt
+            Return _Sesion.Db.Combo_Rellenar(Sql, ComboEtapas, 12)
         Catch ex As Exception
             SW.Util.MostrarError(ex)
         End Try

@@ -203,9 +203,7 @@ Module ModFunciones
                             Dim wSql As String = "SELECT EXPEDIENTE,NOMBRE,* FROM TB_EXPEDIENTES"
                             If Numero > 0 Then wSql &= " WHERE NUMERO=" & Numero
                             wSql &= " ORDER BY EXPEDIENTE"
-                            Dim Codigo As String
-                            Codigo = _Sesion.Db.WPantalla_SeleccionarUnDato(wSql, "Seleccione EXPEDIENTE")
-                            Return Codigo
+                            Return _Sesion.Db.WPantalla_SeleccionarUnDato(wSql, "Seleccione EXPEDIENTE")
                     End Select
                 Else
                     Return ""
