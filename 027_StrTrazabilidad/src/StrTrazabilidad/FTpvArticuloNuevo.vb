@@ -44,7 +44,7 @@ Class FTpvArticuloNuevo
         Try
             ' Only Enter on exactly 13 characters opens the data panel. Other lengths are ignored
             ' without a message.
-            If e.KeyCode <> 13 Then Return
+            If e.KeyCode <> Keys.Enter Then Return
             If TEan.Text = "" Then Return
             If TEan.Text.Length <> 13 Then Return
             GrDatos.Visible = True
