@@ -37,7 +37,7 @@ Friend Class FPerfil
                                 For Each Nodo As TreeNode In TV.Nodes
                                     ' Column names are matched to node Names ignoring case. A
                                     ' column with no matching node changes nothing.
-                                    Call MarcarNodos(Nodo, Col.ColumnName.ToString, _ST.Core.dbComunes.A_Boolean(FilaDatos(Col.ColumnName)))
+                                    Call MarcarNodos(Nodo, Col.ColumnName, _ST.Core.dbComunes.A_Boolean(FilaDatos(Col.ColumnName)))
                                 Next
                         End Select
                     Next
