@@ -328,9 +328,9 @@ Public Class FPedidoBarquetas
                             End If
                         End If
 
-                        Dim ISt As String = _Sesion.Db.DimeValorCampo("SELECT UDS_CAJA FROM ARTICULOS WHERE COD_ARTICULO=" & _Sesion.Db.SQL.PonComillas(CodArti))
-                        If IsNumeric(ISt) Then
-                            LNBarquetas.Text = Format(CInt(ISt), "")
+                        Dim UdsCajaTxt As String = _Sesion.Db.DimeValorCampo("SELECT UDS_CAJA FROM ARTICULOS WHERE COD_ARTICULO=" & _Sesion.Db.SQL.PonComillas(CodArti))
+                        If IsNumeric(UdsCajaTxt) Then
+                            LNBarquetas.Text = Format(CInt(UdsCajaTxt), "")
                         Else
                         End If
                     End If

@@ -134,26 +134,26 @@ Module ModExportacionTexto
                             Next
                             If Not HayError Then
                                 PrintLine(NumArchivo, linea)
-                                Dim w As String = ""
+                                Dim CondicionFila As String = ""
                                 If AccOk <> "" Or Subseccion <> "" Then
                                     Cmps = CamposIndice
                                     For ncmp = 1 To ncamposindice
                                         Dim Campo As String = SL.Datos.VCad(Cmps, ",")
                                         If ncmp > 1 Then
-                                            w &= " AND "
+                                            CondicionFila &= " AND "
                                         End If
-                                        w &= Campo & "=" & _Sesion.Db.Info.FormateaValor(dt1.Columns(ncmp - 1).DataType.ToString(), Fila(ncmp - 1).ToString()) & " "
+                                        CondicionFila &= Campo & "=" & _Sesion.Db.Info.FormateaValor(dt1.Columns(ncmp - 1).DataType.ToString(), Fila(ncmp - 1).ToString()) & " "
                                     Next
                                 End If
                                 If Subseccion <> "" Then
                                     Formato = ""
-                                    HayError = Not ExportarAArchivoTexto(Formato, w, Subseccion, NumArchivo)
+                                    HayError = Not ExportarAArchivoTexto(Formato, CondicionFila, Subseccion, NumArchivo)
                                 End If
                                 If AccOk <> "" And Not HayError Then
-                                    If _Sesion.Db.EjecutarSql(AccOk & " WHERE " & w) <> 0 Then
+                                    If _Sesion.Db.EjecutarSql(AccOk & " WHERE " & CondicionFila) <> 0 Then
                                         NumTotal += 1
                                     Else
-                                        MsgBox("Fallo ejecutando: " & AccOk & " WHERE " & w)
+                                        MsgBox("Fallo ejecutando: " & AccOk & " WHERE " & CondicionFila)
                                     End If
                                 ElseIf Not HayError Then
                                     NumTotal += 1

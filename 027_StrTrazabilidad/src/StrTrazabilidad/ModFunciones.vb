@@ -142,10 +142,10 @@ Module ModFunciones
         Try
             ' Recolouring happens only when ColorFondo is configured. Controls using the form's
             ' current back colour are switched to the configured one.
-            Dim cs As String = _ST.Core.ParametroConfiguracion("ColorFondo")
-            If cs <> "" Then
+            Dim NombreColor As String = _ST.Core.ParametroConfiguracion("ColorFondo")
+            If NombreColor <> "" Then
                 Dim ColActual As Color = FF.BackColor
-                Dim ColFinal As Color = SL.Dibujo.Colores.ColorPorNombre(cs)
+                Dim ColFinal As Color = SL.Dibujo.Colores.ColorPorNombre(NombreColor)
                 Dim ControlSup As Control = FF
                 SW.Form.Control.CambiarColor(ControlSup, ColActual, ColFinal)
             End If
