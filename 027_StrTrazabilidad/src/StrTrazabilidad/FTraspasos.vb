@@ -339,10 +339,10 @@ Public Class FTraspasos
             Dim J As Integer
             Dim Col As Integer
             Dim CampoOr$, CampoDs$, Sust$, Form$
-            Dim Mfocr$
-            Dim Mfost(30) As String
-            Dim Me2(30) As String
-            Dim Me1$
+            Dim ValorOrigen$
+            Dim SustBuscado(30) As String
+            Dim SustNuevo(30) As String
+            Dim EntradaSust$
             Dim Nm As Integer
             Dim NCampos As Integer
 
@@ -354,14 +354,14 @@ Public Class FTraspasos
                 Form = TTrasp(I).Formato(S, J)
                 Nm = 0
                 ' Substitutions are "value~replacement" entries separated by ";". The cap of 30
-                ' matches the size of Mfost and Me2 (index 1..30).
+                ' matches the size of SustBuscado and SustNuevo (index 1..30).
                 Do While Sust <> ""
                     Nm += 1
                     If Nm > 30 Then Nm = 30 : MsgBox("Demasiadas sustituciones") : Exit Do
-                    Me1 = VCad(Sust, ";")
-                    Mfocr = VCad(Me1, "~")
-                    Mfost(Nm) = Mfocr
-                    Me2(Nm) = Me1
+                    EntradaSust = VCad(Sust, ";")
+                    ValorOrigen = VCad(EntradaSust, "~")
+                    SustBuscado(Nm) = ValorOrigen
+                    SustNuevo(Nm) = EntradaSust
                 Loop
                 ' Empty slots from other queries or from a "*" expansion are skipped here.
                 If Len(CampoOr) > 0 Then
@@ -388,15 +388,15 @@ Public Class FTraspasos
                                 ' Column names are matched case-insensitively. If no column
                                 ' matches, the field is left out of the INSERT.
                                 If UCase(DT2.Table.Columns(Col).ColumnName) = UCase(CampoOr) Then
-                                    Mfocr = DT2.Item(Col).ToString
+                                    ValorOrigen = DT2.Item(Col).ToString
                                     For k = 1 To Nm
                                         ' Matching is trimmed and case-insensitive, and the first
                                         ' matching entry wins. Formatting is applied after
                                         ' substitution.
-                                        If Trim(UCase(Mfocr)) = Trim(UCase(Mfost(k))) Then Mfocr = Me2(k) : Exit For
+                                        If Trim(UCase(ValorOrigen)) = Trim(UCase(SustBuscado(k))) Then ValorOrigen = SustNuevo(k) : Exit For
                                     Next
-                                    If Form <> "" Then Mfocr = Format(Mfocr, Form)
-                                    Dim strValorFormateadoOtro = DbDestino.Info.FormateaValor(Tabla_Ds, CampoDs, Mfocr, True, True, Nothing, Nothing, 0)
+                                    If Form <> "" Then ValorOrigen = Format(ValorOrigen, Form)
+                                    Dim strValorFormateadoOtro = DbDestino.Info.FormateaValor(Tabla_Ds, CampoDs, ValorOrigen, True, True, Nothing, Nothing, 0)
                                     SSQL = DbDestino.SQL.ColocarCampoINSERT(SSQL, CampoDs, strValorFormateadoOtro, False)
                                     Exit For
                                 End If
