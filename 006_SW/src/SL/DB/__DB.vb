@@ -406,7 +406,7 @@ Namespace SL
                     End Using
                 End Using
             Catch ex As Exception
-                MostrarErrorSql(ex, CStr(If(TryCast(sqlOLector, String), "")))
+                MostrarErrorSql(ex, If(TryCast(sqlOLector, String), ""))
                 Return Nothing
             End Try
         End Function
