@@ -46,11 +46,11 @@ Friend Class FInsertarRegistros
         Try
             Form.__Eventos.ColocarEventosSeleccionarF12(TTabla)
             Form.__Eventos.ColocarEventosSeleccionarF12(TCampos)
-            Dim bd_ As String = ""
-            Dim l_tabla As String = Me._db.Info.IS_BaseDatosActual(bd_)
+            Dim propietario As String = ""
+            Dim baseDatos As String = Me._db.Info.IS_BaseDatosActual(propietario)
             ' The import button stays disabled unless the definitions table exists in the current
             ' database.
-            If Me._db.Info.ExisteTabla(l_tabla, bd_, "TB_IMPORTACION_EXCEL") Then
+            If Me._db.Info.ExisteTabla(baseDatos, propietario, "TB_IMPORTACION_EXCEL") Then
                 BSeleccionar.Enabled = True
             End If
         Catch ex As Exception
@@ -77,7 +77,7 @@ Friend Class FInsertarRegistros
             Dim ko, nc As Integer
             Dim Log As String = ""
             Dim l_registro As String
-            Dim s_logOk As String = ""
+            Dim s_registrosKo As String = ""
 
             tabla = Trim(TTabla.Text)
             If tabla = "" Then
@@ -141,7 +141,7 @@ Friend Class FInsertarRegistros
                         Else
                             ko = ko + 1
 
-                            s_logOk += l_registro
+                            s_registrosKo += l_registro
                             TLogKo.Text += vbCrLf + Log
                         End If
                         LInfo.Text = "OK:" + CStr(nc) + " / KO:" + CStr(ko)
@@ -153,13 +153,13 @@ Friend Class FInsertarRegistros
             Loop
             If ko > 0 Then
                 ' The clipboard is overwritten only when some row failed.
-                Sistema.CopiarTexto(s_logOk)
+                Sistema.CopiarTexto(s_registrosKo)
                 l_registro = vbCrLf + "Fallos en el portapapeles" + vbCrLf
             Else
                 l_registro = ""
             End If
 
-            MsgBox("Registros insertados:" + CStr(nc) + l_registro + vbCrLf + "Registros que fallaron:" + CStr(ko) + vbCrLf + s_logOk)
+            MsgBox("Registros insertados:" + CStr(nc) + l_registro + vbCrLf + "Registros que fallaron:" + CStr(ko) + vbCrLf + s_registrosKo)
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
@@ -194,9 +194,7 @@ Friend Class FInsertarRegistros
             Using f As New FTablasYCampos(Me._db, FTablasYCampos.tiposSeleccion.tablas, False, "")
 
                 If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    Dim s As String = f.Seleccion
-
-                    TTabla.Text = s
+                    TTabla.Text = f.Seleccion
 
                 End If
             End Using
