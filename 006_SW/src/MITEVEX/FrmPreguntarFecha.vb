@@ -131,9 +131,8 @@ Public Class FrmPreguntarFecha
     Private Sub FrmPreguntarFecha_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Form.Control.Text.EventoUsarFlechaParaFecha(TFecha)
-            Dim f As System.Windows.Forms.Form = Me
             ' The key "StrFecha" must match the one used by Guardar in FormClosing.
-            Form.Posicion.Recuperar(f, "StrFecha", True)
+            Form.Posicion.Recuperar(Me, "StrFecha", True)
             CalendarControl1.Focus()
         Catch ex As Exception
 
@@ -208,8 +207,7 @@ Public Class FrmPreguntarFecha
             Dim controles As System.Windows.Forms.Control() = {ChTactil, ChZoom}
             Dim propiedades As String() = {"Checked", "Checked"}
             Dim valores As Object() = {ChTactil.Checked, ChZoom.Checked}
-            Dim f As System.Windows.Forms.Form = Me
-            Form.Posicion.Guardar(f, "StrFecha", True, controles, propiedades, valores)
+            Form.Posicion.Guardar(Me, "StrFecha", True, controles, propiedades, valores)
 
         Catch ex As Exception
 
@@ -228,24 +226,24 @@ Public Class FrmPreguntarFecha
     Private Sub ChZoom_CheckedChanged(sender As Object, e As EventArgs) Handles ChZoom.CheckedChanged
         Try
 
-            Dim f As CalendarAppearances = CalendarControl1.CalendarAppearance
+            Dim apariencia As CalendarAppearances = CalendarControl1.CalendarAppearance
             Dim grande As Drawing.Font
             Dim peque As Drawing.Font
             If ChZoom.Checked Then
                 ' The selected day is drawn larger than the other days: 30/18 points when zoomed
                 ' and 12/11 points otherwise.
-                grande = New Drawing.Font(f.DayCellSelected.Font.FontFamily, 30)
-                peque = New Drawing.Font(f.DayCellSelected.Font.FontFamily, 18)
+                grande = New Drawing.Font(apariencia.DayCellSelected.Font.FontFamily, 30)
+                peque = New Drawing.Font(apariencia.DayCellSelected.Font.FontFamily, 18)
             Else
-                grande = New Drawing.Font(f.DayCellSelected.Font.FontFamily, 12)
-                peque = New Drawing.Font(f.DayCellSelected.Font.FontFamily, 11)
+                grande = New Drawing.Font(apariencia.DayCellSelected.Font.FontFamily, 12)
+                peque = New Drawing.Font(apariencia.DayCellSelected.Font.FontFamily, 11)
             End If
 
-            f.DayCell.Font = peque
-            f.DayCellSelected.Font = grande
-            f.DayCellToday.Font = peque
+            apariencia.DayCell.Font = peque
+            apariencia.DayCellSelected.Font = grande
+            apariencia.DayCellToday.Font = peque
 
-            f = Nothing
+            apariencia = Nothing
         Catch ex As Exception
 
         End Try
