@@ -142,7 +142,7 @@ Namespace SW.Form
         End Sub
 
         Public Shared Sub Delegado_TabConEnter_KeyPress(sender As Object, e As WF.KeyPressEventArgs)
-            If e.KeyChar = ChrW(13) Then
+            If e.KeyChar = ControlChars.Cr Then
                 e.Handled = True
                 Dim c = TryCast(sender, WF.Control)
                 Dim f As WF.Control = If(c Is Nothing, Nothing, If(CType(c.FindForm, WF.Control), c.Parent))
