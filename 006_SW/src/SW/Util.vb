@@ -466,9 +466,8 @@ Public Class Util
                             mEdit.Dock = Windows.Forms.DockStyle.Fill
                             ' The memo is filled and then set read-only, so the preview cannot
                             ' edit the text.
-                            Dim texto As String = SL.Sistema.Archivo.LeerTodo(archivo, Nothing)
                             ' asignamos su contenido al memo
-                            mEdit.Text = texto
+                            mEdit.Text = SL.Sistema.Archivo.LeerTodo(archivo, Nothing)
                             mEdit.Properties.ReadOnly = True
                             Return mEdit
                         End If
