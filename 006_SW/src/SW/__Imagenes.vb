@@ -537,15 +537,13 @@ Public Class __Imagenes
     End Function
     Public Shared Function __DimeBitmapSvg(rutaCompletaArchivoImagenSvg As String) As SvgBitmap
         If File.Exists(rutaCompletaArchivoImagenSvg) Then
-            Dim img = SvgBitmap.FromFile(rutaCompletaArchivoImagenSvg)
-            Return img
+            Return SvgBitmap.FromFile(rutaCompletaArchivoImagenSvg)
         End If
         Return Nothing
     End Function
     Public Shared Function __DimeImagenSvg(rutaCompletaArchivoImagenSvg As String) As SvgImage
         If File.Exists(rutaCompletaArchivoImagenSvg) Then
-            Dim img = SvgImage.FromFile(rutaCompletaArchivoImagenSvg)
-            Return img
+            Return SvgImage.FromFile(rutaCompletaArchivoImagenSvg)
         End If
         Return Nothing
     End Function
