@@ -139,9 +139,7 @@ Public Class __PdfProcessor
         If pdfArea Is Nothing Then
             Return Nothing
         End If
-        Dim lista As IList(Of Bitmap)
-        lista = dp.GetImages(pdfArea)
-        Return lista
+        Return dp.GetImages(pdfArea)
     End Function
 
     Public Function ExtraerImagenes(pagina As Integer, x1_cm As Double, y1_cm As Double, x2_cm As Double, y2_cm As Double) As IList(Of Bitmap)
@@ -237,29 +235,29 @@ Public Class __PdfProcessor
 
     Public ReadOnly Property NumeroPaginas As Integer
         Get
-            ' vConectado is True only when this getter loaded the file itself. In that case it
+            ' cargadoAqui is True only when this getter loaded the file itself. In that case it
             ' closes the file again, so reading the count leaves the connection state as it found
             ' it. Returns 0 when the file cannot be loaded.
-            Dim vConectado As Boolean
+            Dim cargadoAqui As Boolean
             If Conectado Then
-                vConectado = False
+                cargadoAqui = False
             Else
                 CargarArchivo()
-                vConectado = True
+                cargadoAqui = True
             End If
 
-            Dim vnump As Integer
+            Dim numPaginas As Integer
             If Conectado Then
-                vnump = _processor.Document.Pages.Count
+                numPaginas = _processor.Document.Pages.Count
             Else
-                vnump = 0
+                numPaginas = 0
             End If
 
-            If vConectado Then
+            If cargadoAqui Then
                 Cerrar()
             End If
 
-            Return vnump
+            Return numPaginas
         End Get
     End Property
 
@@ -344,7 +342,7 @@ Public Class __PdfProcessor
             If rutaDoc <> "" Then
                 Dim nDoc As Integer = 0
                 Dim nErr As Integer = 0
-                Dim [mE] As FListaMensajes = New FListaMensajes()
+                Dim mensajes As FListaMensajes = New FListaMensajes()
                 ' rutaDoc may hold several paths separated by commas. Blank entries are skipped,
                 ' and missing files are listed and counted as errors.
                 Dim aRutas() As String = rutaDoc.Split(","c)
@@ -355,7 +353,7 @@ Public Class __PdfProcessor
                             _processor.AppendDocument(vRuta)
                             nDoc = nDoc + 1
                         Else
-                            [mE].NuevaLinea("No encontrado: " & vRuta)
+                            mensajes.NuevaLinea("No encontrado: " & vRuta)
                             nErr = nErr + 1
                         End If
                     End If
@@ -363,7 +361,7 @@ Public Class __PdfProcessor
                 ' If any path was missing, the result is False and nothing is saved, even if other
                 ' files were already appended in memory.
                 If nErr > 0 Then
-                    [mE].ShowDialog()
+                    mensajes.ShowDialog()
                     vResultado = False
                 Else
                     If nDoc > 0 Then
