@@ -76,8 +76,9 @@ Public Class PesoPaletTests
         Using b As New Base
             Using f As New XF_PesoBrutoPalet(b.Core, "", XF_PesoBrutoPalet.Acciones.EditarPalet)
                 Assert.Equal(DialogResult.Cancel, f.ShowDialog())
+                ' The closer may also meet the window itself before its own Close on load takes effect.
+                Assert.Equal(1, b.Dialogos.Vistos.Where(Function(v) Not v.StartsWith(f.Text & ": ")).Count)
             End Using
-            Assert.Equal(1, b.Dialogos.Vistos.Count)
         End Using
     End Sub
 
