@@ -14,7 +14,7 @@ Public Class FrmOpLectorMini
         _fExp = Nothing
     End Sub
 
-    Private Sub XF_ExpLectorPocket_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmOpLectorMini_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ColocarTextosInfo()
         Catch ex As Exception
