@@ -6,7 +6,7 @@ Public Class FrmOpIds
     ''' <summary>
     ''' KeyPreview is set on the form, so F3 and Escape reach this handler even while TId has focus.
     ''' </summary>
-    Private Sub FVariosIds_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FrmOpIds_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F3 : PulsarAceptar()
