@@ -22,14 +22,14 @@ Public Class FrmOpElementosBorrar
     End Sub
 
 
-    Private Sub FPtBorrar_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    Private Sub FrmOpElementosBorrar_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
         Try
             TId.Focus()
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub FPtBorrar_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmOpElementosBorrar_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
             ChActAlbC.Checked = _core.ParametroConfiguracion("BorrarElemActAlbC").A_Boolean
             ChActAlbV.Checked = _core.ParametroConfiguracion("BorrarElemActAlbV").A_Boolean
@@ -49,9 +49,7 @@ Public Class FrmOpElementosBorrar
 
     Private Sub TId_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TId.KeyDown
         Try
-            Dim KeyCode As Keys = e.KeyCode
-
-            Select Case KeyCode
+            Select Case e.KeyCode
 
                 Case System.Windows.Forms.Keys.Enter
                     ' The text is cleared only after a successful delete. A failed ID stays
@@ -83,10 +81,10 @@ Public Class FrmOpElementosBorrar
                 End If
             End If
 
-            Dim obsoleto As String = ""
+            Dim respError As String = ""
             ' The checkbox states at the moment Enter is pressed decide which delivery notes are
-            ' updated. obsoleto is shown after the ID when the delete fails.
-            If _core.Empresa.ProduccionElementos.BorrarElemento(idSinSscc, False, obsoleto, False, ChActAlbC.Checked, ChActAlbV.Checked, True, "") Then
+            ' updated. respError is shown after the ID when the delete fails.
+            If _core.Empresa.ProduccionElementos.BorrarElemento(idSinSscc, False, respError, False, ChActAlbC.Checked, ChActAlbV.Checked, True, "") Then
                 ' The running count exists only in this label's text, starting from the designer's
                 ' "0".
                 LCont.Text = Format(LCont.Text.A_Integer + 1)
@@ -98,7 +96,7 @@ Public Class FrmOpElementosBorrar
                 Return True
             Else
                 LInfo.ForeColor = Color.Red
-                LInfo.Text = "No se borró " & IdTexto & ": " & obsoleto
+                LInfo.Text = "No se borró " & IdTexto & ": " & respError
                 Return False
             End If
         Catch ex As Exception
