@@ -12,10 +12,10 @@ Public Class FrmOpLectorExpComprArticulos
         _core = core_
     End Sub
 #Region "CONTROLES FORMULARIO"
-    Private Sub FExpedicionesLectorComprobar_Enter(sender As Object, e As System.EventArgs) Handles MyBase.Enter
+    Private Sub FrmOpLectorExpComprArticulos_Enter(sender As Object, e As System.EventArgs) Handles MyBase.Enter
         Me.TId.SelectAll()
     End Sub
-    Private Sub FExpedicionesLectorComprobar_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FrmOpLectorExpComprArticulos_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F1 : Me.TId.Focus() : Me.TId.SelectAll()
@@ -26,7 +26,7 @@ Public Class FrmOpLectorExpComprArticulos
             'No hay que mostrar ningún error
         End Try
     End Sub
-    Private Sub FExpedicionesLectorComprobar_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmOpLectorExpComprArticulos_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             Me.TId.Focus()
         Catch ex As Exception
@@ -88,7 +88,7 @@ Public Class FrmOpLectorExpComprArticulos
                 Art = F(0).ToString
             End If
             it.SubItems.Add(Art)
-            Dim Art2 As String = ""
+            Dim nombreArt As String = ""
             Dim Encontrado As Boolean = False
             ' The summary keeps one row per article code. A repeat adds 1 to UDS and reuses the
             ' stored name, so DimeNombre runs only on an article's first scan. The same ID scanned
@@ -96,21 +96,21 @@ Public Class FrmOpLectorExpComprArticulos
             For i As Integer = 0 To LVRES.Items.Count - 1
                 If LVRES.Items.Item(i).Text = Art Then
                     Encontrado = True
-                    Art2 = LVRES.Items.Item(i).SubItems(1).Text
+                    nombreArt = LVRES.Items.Item(i).SubItems(1).Text
                     LVRES.Items.Item(i).SubItems(2).Text = (LVRES.Items.Item(i).SubItems(2).Text.A_Integer + 1).ToString
                     Exit For
                 End If
             Next
             If Not Encontrado Then
-                If Art <> "" Then Art2 = _core.Empresa.Articulos.DimeNombre(Art)
+                If Art <> "" Then nombreArt = _core.Empresa.Articulos.DimeNombre(Art)
                 Dim itm As New ListViewItem
                 itm.Text = Art
-                itm.SubItems.Add(Art2)
+                itm.SubItems.Add(nombreArt)
                 itm.SubItems.Add("1")
                 LVRES.Items.Add(itm)
             End If
-            ' Art2 is only known after the summary step, so the name column is filled here.
-            it.SubItems.Add(Art2)
+            ' nombreArt is only known after the summary step, so the name column is filled here.
+            it.SubItems.Add(nombreArt)
             LV.Items.Add(it)
             ' The box is cleared only on success; after an error the code stays there.
             Me.TId.Text = ""
