@@ -156,7 +156,7 @@ Public Class FrmIncidencia
         PulsarCancelar()
     End Sub 'BCANCELAR
 
-    Private Sub BRepetirEtiquetas_Click(sender As Object, e As EventArgs) Handles BAceptar.Click
+    Private Sub BAceptar_Click(sender As Object, e As EventArgs) Handles BAceptar.Click
         PulsarAceptar()
     End Sub 'BACEPTAR
 
