@@ -32,7 +32,7 @@ Public Class FrmSeleccionarLote
     ''' KeyPreview is on, so the form sees these keys before the focused control. Handlers get
     ''' Nothing as sender, and exceptions are ignored.
     ''' </summary>
-    Private Sub FDatosDespiece_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmSeleccionarLote_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             Select Case e.KeyCode
                 Case Keys.F3
@@ -55,7 +55,7 @@ Public Class FrmSeleccionarLote
         End Try
     End Sub
 
-    Private Sub FDatosDespiece_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FrmSeleccionarLote_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             _Eventos.KeyDown_TabConEnter(Me)
             _Eventos.Enter_SelectAll(Me)
@@ -151,9 +151,9 @@ Public Class FrmSeleccionarLote
 
     Private Sub BOperario_Click(sender As Object, e As EventArgs) Handles BOperario.Click, LOperario.Click
         Try
-            Dim myReturn As String = _core.Empresa.Personal.WinPantallaSeleccionarOperario(Nothing, False)
-            If myReturn <> "" Then
-                TOperario.Text = myReturn
+            Dim codOperario As String = _core.Empresa.Personal.WinPantallaSeleccionarOperario(Nothing, False)
+            If codOperario <> "" Then
+                TOperario.Text = codOperario
             End If
         Catch ex As Exception
             SW.Util.MostrarError(ex, "")
