@@ -93,7 +93,7 @@ Public Class FrmOpEtArticulo
     ''' Articles are filled first. LArticulo has no selection yet, so its text is empty and every
     ''' breakdown is listed.
     ''' </summary>
-    Private Sub FEntrTransfArticulo_Load(eventSender As System.Object, eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmOpEtArticulo_Load(eventSender As System.Object, eventArgs As System.EventArgs) Handles MyBase.Load
         RellenaArticulos()
         Me.RellenaDespieces()
 
