@@ -158,7 +158,7 @@ Public Class FrmMatVCalcularPrecios
     End Function
 
     '----------------------------------------------------------
-    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles BCancelar.Click
+    Private Sub BCancelar_Click(sender As Object, e As EventArgs) Handles BCancelar.Click
         Cancelar()
     End Sub
 
