@@ -19,7 +19,7 @@ Public Class FrmEnvases
 
     End Sub
 
-    Private Sub FPuntoVerde_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FrmEnvases_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
 
         Try
@@ -37,7 +37,7 @@ Public Class FrmEnvases
 
     End Sub
 
-    Private Sub FPuntoVerde_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmEnvases_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         Try
 
@@ -170,10 +170,10 @@ Public Class FrmEnvases
 
         Try
 
-            Dim I = DimeTipoActual()
-            If I <> "" Then
+            Dim codVerde = DimeTipoActual()
+            If codVerde <> "" Then
 
-                Dim r = _core.Empresa.Envases.PuntoVerde.WinPantallaEditar(I, "")
+                Dim r = _core.Empresa.Envases.PuntoVerde.WinPantallaEditar(codVerde, "")
                 If r = DialogResult.OK Then RellenaLV()
 
             End If
@@ -204,11 +204,11 @@ Public Class FrmEnvases
 
         Try
 
-            Dim idt = DimeTipoActual()
+            Dim codVerde = DimeTipoActual()
 
-            If idt <> "" Then
+            If codVerde <> "" Then
 
-                If _core.Empresa.Envases.PuntoVerde.BorrarWin(idt, True) Then RellenaLV()
+                If _core.Empresa.Envases.PuntoVerde.BorrarWin(codVerde, True) Then RellenaLV()
 
             End If
 
@@ -226,8 +226,8 @@ Public Class FrmEnvases
 
             ' Passes True so that losing the selection brings no warning. An empty result then
             ' clears the code box and the detail list.
-            Dim I = DimeTipoActual(True)
-            TST_PuntoVerde.Text = I
+            Dim codVerde = DimeTipoActual(True)
+            TST_PuntoVerde.Text = codVerde
             RellenaDetalle()
 
         Catch ex As Exception
@@ -281,8 +281,8 @@ Public Class FrmEnvases
 
             If CodigoPV <> "" Then
 
-                Dim Ca = _core.Empresa.Articulos.Preguntar("Artículo:", False, "")
-                If Ca <> "" Then
+                Dim codArticulo = _core.Empresa.Articulos.Preguntar("Artículo:", False, "")
+                If codArticulo <> "" Then
 
                     Dim Sql As String
 
@@ -292,10 +292,10 @@ Public Class FrmEnvases
                     Sql = "INSERT INTO TB_P_VERDE_LIN () VALUES ()"
 
                     Sql = _core.dbE.SQL.ColocarCampoINSERT(Sql, "COD_VERDE", CodigoPV, True)
-                    Sql = _core.dbE.SQL.ColocarCampoINSERT(Sql, "COD_ARTICULO", Ca, True)
+                    Sql = _core.dbE.SQL.ColocarCampoINSERT(Sql, "COD_ARTICULO", codArticulo, True)
 
                     _core.dbE.EjecutarSql(Sql, False)
-                    _core.Empresa.Envases.PuntoVerde.WinPantallaEditarLinea(CodigoPV, Ca)
+                    _core.Empresa.Envases.PuntoVerde.WinPantallaEditarLinea(CodigoPV, codArticulo)
 
                     RellenaDetalle()
 
@@ -316,18 +316,18 @@ Public Class FrmEnvases
 
         Try
 
-            Dim I = LV.SeleccionId(LVPV, True)
-            If I <> "" Then
+            Dim codVerde = LV.SeleccionId(LVPV, True)
+            If codVerde <> "" Then
 
 
                 ' SubItems(1) is COD_ARTICULO only because it is the second column in the detail
                 ' SELECT, so reordering that query changes which value is read here. Only the
                 ' first selected row is used.
-                Dim Ca = LVPV.SelectedItems(0).SubItems(1).Text
+                Dim codArticulo = LVPV.SelectedItems(0).SubItems(1).Text
 
-                If Ca <> "" Then
+                If codArticulo <> "" Then
 
-                    _core.Empresa.Envases.PuntoVerde.WinPantallaEditarLinea(I, Ca)
+                    _core.Empresa.Envases.PuntoVerde.WinPantallaEditarLinea(codVerde, codArticulo)
                     RellenaDetalle()
 
                 End If
@@ -345,16 +345,16 @@ Public Class FrmEnvases
 
         Try
 
-            Dim I = LV.SeleccionId(LVPV, True)
+            Dim codVerde = LV.SeleccionId(LVPV, True)
 
-            If I <> "" Then
+            If codVerde <> "" Then
 
-                Dim Ca = LVPV.SelectedItems(0).SubItems(1).Text
+                Dim codArticulo = LVPV.SelectedItems(0).SubItems(1).Text
 
 
-                If Ca <> "" Then
+                If codArticulo <> "" Then
 
-                    _core.Empresa.Envases.PuntoVerde.BorrarLinea(I, Ca)
+                    _core.Empresa.Envases.PuntoVerde.BorrarLinea(codVerde, codArticulo)
                     RellenaDetalle()
 
                 End If
