@@ -85,7 +85,7 @@ Public Class FrmEnvasesMov
     '****************************************************************************************************
     '****************************************************************************************************
     '------------------------------------------------------------------------------------------------
-    Private Sub TSB_EnvasesBorrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_Borrar.ItemClick
+    Private Sub BBI_Borrar_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_Borrar.ItemClick
         Try
             Dim cod_pedido_ As String
             Dim linea_ As Integer
@@ -245,15 +245,15 @@ Public Class FrmEnvasesMov
     '****************************************************************************************************
     '****************************************************************************************************
     '------------------------------------------------------------------------------------------------
-    Private Sub TSB_EnvasesRehacerLista_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_RehacerLista.ItemClick
+    Private Sub BBI_RehacerLista_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_RehacerLista.ItemClick
         RellenaLV()
     End Sub
     '------------------------------------------------------------------------------------------------
-    Private Sub TSB_EnvasesCopiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_CopiarLista.ItemClick
+    Private Sub BBI_CopiarLista_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_CopiarLista.ItemClick
         SW.Form.Control.LV.Copiar(LV, True, False)
     End Sub
     '------------------------------------------------------------------------------------------------
-    Private Sub TSB_EnvasesEditar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_Editar.ItemClick
+    Private Sub BBI_Editar_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_Editar.ItemClick
         Try
             Dim cod_pedido_ As String
             Dim linea_ As Integer
@@ -325,7 +325,7 @@ Public Class FrmEnvasesMov
         End Try
     End Sub
     '------------------------------------------------------------------------------------------------
-    Private Sub TSB_EnvasesImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_ImprimirLista.ItemClick
+    Private Sub BBI_ImprimirLista_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBI_ImprimirLista.ItemClick
         SW.Form.Control.LV.Imprimir(LV, "Envases", "", "", Nothing)
     End Sub
     '****************************************************************************************************
