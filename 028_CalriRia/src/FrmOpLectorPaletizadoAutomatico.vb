@@ -16,7 +16,7 @@ Public Class FrmOpLectorPaletizadoAutomatico
         _fExp = fExp_
     End Sub
     Private _formActivado As Boolean
-    Private Sub XF_PaletizadoAutomaticoLector_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub FrmOpLectorPaletizadoAutomatico_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
 
             TId.Focus()
@@ -31,7 +31,7 @@ Public Class FrmOpLectorPaletizadoAutomatico
 
         End Try
     End Sub
-    Private Sub XF_PaletizadoAutomaticoLector_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FrmOpLectorPaletizadoAutomatico_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
 
             ' The designer texts are cleared so that the form opens with no pallet started.
@@ -134,10 +134,10 @@ Public Class FrmOpLectorPaletizadoAutomatico
             ' not incremented here. With a total of 48, the 48th unit closes the pallet.
             LNumero.Text = _fExp.LContPalet.Text
             Dim numero As Integer = LNumero.Text.A_Integer
-            Dim numerot As Integer = LNumeroTotal.Text.A_Integer
+            Dim numeroTotal As Integer = LNumeroTotal.Text.A_Integer
             LNumero.Text = numero.ToString
 
-            If numero >= numerot Then
+            If numero >= numeroTotal Then
                 FinalizarPale()
             End If
             Return True
@@ -155,25 +155,25 @@ Public Class FrmOpLectorPaletizadoAutomatico
                 ' uses 8 characters and the "310" block uses 10. Without "310" then "240",
                 ' articulo stays empty and the scan is rejected. A shorter remainder makes
                 ' Substring throw, and the catch returns False.
-                Dim i As String = id.Substring(20)
-                If i.Substring(0, 2) = "17" Then
-                    i = i.Substring(8)
+                Dim resto As String = id.Substring(20)
+                If resto.Substring(0, 2) = "17" Then
+                    resto = resto.Substring(8)
                 End If
-                If i.Substring(0, 3) = "310" Then
-                    i = i.Substring(10)
-                    If i.Substring(0, 3) = "240" Then
-                        i = i.Substring(3)
+                If resto.Substring(0, 3) = "310" Then
+                    resto = resto.Substring(10)
+                    If resto.Substring(0, 3) = "240" Then
+                        resto = resto.Substring(3)
                         ' The article is normalized to 6 characters. For example, "0001234"
                         ' becomes "001234" and "1234" becomes "001234".
-                        If i.Length = 7 Then
-                            If i.Substring(0, 1) = "0" Then
-                                i = i.Substring(1)
+                        If resto.Length = 7 Then
+                            If resto.Substring(0, 1) = "0" Then
+                                resto = resto.Substring(1)
                             End If
                         End If
-                        If i.Length < 6 Then
-                            i = StrDup(6 - i.Length, "0") & i
+                        If resto.Length < 6 Then
+                            resto = StrDup(6 - resto.Length, "0") & resto
                         End If
-                        articulo = i
+                        articulo = resto
                     End If
                 End If
             Else
@@ -183,13 +183,13 @@ Public Class FrmOpLectorPaletizadoAutomatico
                 _core.Utilidades.W_Ko("ID: " & id & " NO ENCONTRADO", 0, False)
                 Return False
             End If
-            ' dt(0) and dt(1) follow the order of this field list.
-            Dim dt As Object() = _core.Empresa.Articulos.ValorCampos(articulo, "CAJAS_PALET,EtiquetaPale", False)
-            If dt Is Nothing Then
+            ' datosArticulo(0) and datosArticulo(1) follow the order of this field list.
+            Dim datosArticulo As Object() = _core.Empresa.Articulos.ValorCampos(articulo, "CAJAS_PALET,EtiquetaPale", False)
+            If datosArticulo Is Nothing Then
                 _core.Utilidades.W_Ko("ARTICULO: " & articulo & " NO ENCONTRADO", 0, False)
                 Return False
             End If
-            Dim numeroCajasPale As Integer = Extensiones.A_Integer_O(dt(0))
+            Dim numeroCajasPale As Integer = Extensiones.A_Integer_O(datosArticulo(0))
 
             ' Boxes per pallet falls back from the article, to the configuration parameter, to 48.
             If numeroCajasPale = 0 Then
@@ -198,7 +198,7 @@ Public Class FrmOpLectorPaletizadoAutomatico
             If numeroCajasPale = 0 Then
                 numeroCajasPale = 48
             End If
-            Dim etiquetaPale As String = dt(1).ToString
+            Dim etiquetaPale As String = datosArticulo(1).ToString
             ' "77" is sent only when the scan is shorter than 18 or longer than 20 characters.
             If TId.Text.Length >= 18 AndAlso TId.Text.Length < 21 Then
             Else
@@ -215,8 +215,8 @@ Public Class FrmOpLectorPaletizadoAutomatico
     End Function
     Private Function FinalizarPale() As Boolean
         Try
-            ' "87" is also the close code accepted at 277. With format "A4", the id becomes
-            ' "87FMTA4".
+            ' "87" is also the close code accepted in ProcesarLectura. With format "A4", the id
+            ' becomes "87FMTA4".
             Dim id As String = "87"
             Dim formato As String = TFormato.Text.Trim
             If formato <> "" Then
@@ -234,7 +234,7 @@ Public Class FrmOpLectorPaletizadoAutomatico
         End Try
     End Function
 
-    Private Sub XF_PaletizadoAutomaticoLector_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+    Private Sub FrmOpLectorPaletizadoAutomatico_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         Try
             Form.Posicion.Guardar(Me, "PA", True, Nothing, Nothing, Nothing)
         Catch ex As Exception
@@ -259,7 +259,7 @@ Public Class FrmOpLectorPaletizadoAutomatico
         End Try
     End Sub
 
-    Private Sub XF_PaletizadoAutomaticoLector_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmOpLectorPaletizadoAutomatico_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
 
             Select Case e.KeyCode
