@@ -323,7 +323,7 @@ Public Class FrmAnalisisTercero
         End Try
     End Sub
 
-    Private Sub ChComprasArticulos_CheckedChanged(sender As Object, e As EventArgs) Handles ChComprasMostrarArticulos.CheckedChanged
+    Private Sub ChComprasMostrarArticulos_CheckedChanged(sender As Object, e As EventArgs) Handles ChComprasMostrarArticulos.CheckedChanged
         RellenaCompras()
     End Sub
 
