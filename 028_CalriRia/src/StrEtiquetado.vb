@@ -98,7 +98,7 @@ Public Class StrEtiquetado
         End Get
     End Property
 
-    Private Sub BOcultarSetup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BCancelar.Click
+    Private Sub BCancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BCancelar.Click
         Try
             Cancelar()
         Catch ex As System.Exception
