@@ -157,7 +157,7 @@ Public Class __ControlTaras
             Dim tara = ""
             If StrInputBox("Tara de palet", tara, True, False, "", False, False, True, False) Then
                 ' The typed value goes in as is. EditValueChanged then recomputes the total.
-                _TTara.Text = CStr(tara)
+                _TTara.Text = tara
             End If
         Catch ex As Exception
             MostrarError(ex, "")
