@@ -586,7 +586,7 @@ Partial Public Class __Core
                                     ' A "No" answer below does not stop printing the new order when
                                     ' AlbVImprimirAlCerrar is on. The question is asked either way,
                                     ' after the new order has been opened for editing.
-                                    Dim ImprimirEnCierre As Boolean = CBool(_core.ParametroConfiguracion("AlbVImprimirAlCerrar").A_Boolean)
+                                    Dim ImprimirEnCierre As Boolean = _core.ParametroConfiguracion("AlbVImprimirAlCerrar").A_Boolean
                                     Me.WinPantallaEditarAlbV(C)
                                     If MsgBox("¿Imprimo el documento de pedido?" & vbCrLf & C, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                                         ImprimirEnCierre = True
