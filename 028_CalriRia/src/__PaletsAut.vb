@@ -112,22 +112,22 @@ Partial Public Class __Core
                     ' Each palet is checked and updated again one by one. Palets already changed
                     ' stay changed if a later one fails.
                     Dim ok As Integer = 0
-                    Dim kk As Integer = 0
+                    Dim ko As Integer = 0
                     For Each dr As DataRow In dtPalets.Rows
                         Dim idPalet As Integer = _DB.A_Integer(dr(0))
                         If CambiarLineaProduccion(idPalet, lineaFinal) Then
                             ok += 1
                         Else
-                            kk += 1
+                            ko += 1
                         End If
                     Next
                     ' True only when every palet succeeded. An empty table gives 0 OK and returns
                     ' False.
-                    If ok > 0 And kk = 0 Then
+                    If ok > 0 And ko = 0 Then
                         SW.Util.DarMensaje("OK " & ok & " registros")
                         Return True
                     Else
-                        MsgBox("Registros OK: " & ok & vbCrLf & "Registros KO: " & kk)
+                        MsgBox("Registros OK: " & ok & vbCrLf & "Registros KO: " & ko)
                         Return False
                     End If
                 End Function
