@@ -56,10 +56,10 @@ Partial Public Class __Core
                     ' Deletion happens only after both checks pass. If it fails, no new details
                     ' are written.
                     If EliminarDetalle(OrdenProd, Plantilla, Fase, Linea, True) = False Then Return False
-                    Dim msAlm As String
+                    Dim claveLinea As String
                     Dim sql As String
-                    msAlm = OrdenProd & "," & Plantilla & "," & Fase & "," & Linea
-                    Dim cond As String = Condicion(msAlm, False)
+                    claveLinea = OrdenProd & "," & Plantilla & "," & Fase & "," & Linea
+                    Dim cond As String = Condicion(claveLinea, False)
                     ' Dropping the Detalle=NULL clause widens the filter to every detail still
                     ' stored for this line.
                     cond = cond.Replace(" AND Detalle=NULL", "")
@@ -81,13 +81,13 @@ Partial Public Class __Core
                         ' stay consecutive.
                         If Unidades(n) <> 0 Then
                             detalle += 1
-                            Dim cond2 As String = msAlm & "," & detalle.ToString
+                            Dim cond2 As String = claveLinea & "," & detalle.ToString
                             ' Detail 1 is written in place. Every later detail is first cloned
                             ' from detail 1, so it inherits that row's other columns before the
                             ' seven listed fields are overwritten.
                             If detalle = 1 Then
                             Else
-                                Clonar(msAlm & ",1", cond2)
+                                Clonar(claveLinea & ",1", cond2)
                             End If
                             Actualizar(cond2, {"CodArticulo", "Unidades", "Observaciones", "Destino", "CodPedido", "LineaPedido", "Cliente"},
                                                   {CodArticulo(n), Unidades(n), Observaciones(n), destino(n), codPedidos(n), lineaPedido(n),
@@ -147,9 +147,9 @@ Partial Public Class __Core
                     ' Once a work order exists the line is locked. Without a log this throws; with
                     ' a log it writes the message and returns False.
                     If ot <> "" Then
-                        Dim msAlm As String = "** No se puede asignar la línea de producción con la OT generada"
-                        If fLog Is Nothing Then Throw New Exception(msAlm)
-                        fLog.NuevaLinea(msAlm)
+                        Dim mensaje As String = "** No se puede asignar la línea de producción con la OT generada"
+                        If fLog Is Nothing Then Throw New Exception(mensaje)
+                        fLog.NuevaLinea(mensaje)
                         Return False
                     End If
                     If lineaProduccion <> "" Then
