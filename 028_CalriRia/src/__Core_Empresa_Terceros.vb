@@ -231,11 +231,11 @@ Partial Public Class __Core
                     ' non-empty, because the empty check above runs first.
                     If CodTercero <> "" Then Dato = CodTercero
                     If TipoTercero <> "" Then
-                        Dim ncpo As String
+                        Dim campoTipo As String
                         ' The party-type column differs between suppliers and customers.
-                        If EsCompra Then ncpo = "COD_TIPO_P" Else ncpo = "COD_TIPO_DEFECTO"
+                        If EsCompra Then campoTipo = "COD_TIPO_P" Else campoTipo = "COD_TIPO_DEFECTO"
                         If CadBusq <> "" Then CadBusq &= " AND "
-                        CadBusq &= ncpo & "=" & TipoTercero.SQL_EntreComillas("'")
+                        CadBusq &= campoTipo & "=" & TipoTercero.SQL_EntreComillas("'")
                     End If
                     ' The type filter is copied into a new table so that the RowFilter assignments
                     ' below replace each other without losing it.
@@ -466,13 +466,13 @@ Partial Public Class __Core
                     SQL &= ",T.CENTRO_COSTE2,T.CENTRO_COSTE3"
                     SQL &= ",T.CENTRO_COSTE_PRO,T.CENTRO_COSTE_PRO2,T.CENTRO_COSTE_PRO3"
 
-                    Dim NV As String
+                    Dim vista As String
                     If EsCompra Then
-                        NV = "V_Proveedores"
+                        vista = "V_Proveedores"
                     Else
-                        NV = "V_Clientes"
+                        vista = "V_Clientes"
                     End If
-                    SQL &= " FROM " & NV & " T "
+                    SQL &= " FROM " & vista & " T "
 
                     SQL &= " WHERE"
 
