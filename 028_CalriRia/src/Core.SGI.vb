@@ -62,20 +62,20 @@ Partial Public Class __Core
                         _core.Utilidades.RegistrarLog("SGI_Paletizado", lin, False, Nothing)
                         'Actualizar los datos del palet en la tabla definitiva
                         If Not idPaletSTR = Nothing Then
-                            Dim _dr As DataRow = _core.dbE.DimeDataRow("SELECT * FROM P_PaletsAut WHERE IdPalet=" & idPaletSTR.ToString)
+                            Dim drPalet As DataRow = _core.dbE.DimeDataRow("SELECT * FROM P_PaletsAut WHERE IdPalet=" & idPaletSTR.ToString)
                             Dim estado As String = ""
-                            If _dr IsNot Nothing Then
-                                estado = _dr!Estado.ToString
+                            If drPalet IsNot Nothing Then
+                                estado = drPalet!Estado.ToString
                                 sql = "UPDATE " & _core.Empresa.ProduccionElementos.Tabla & " SET"
-                                sql &= " COD_PEDIDO_VENTA=" & _dr!CodPedido.ToString.SQL_EntreComillas("'")
-                                sql &= ",LIN_PEDIDO=" & _core.dbE.A_Integer(_dr!LineaPedido).ToString
-                                sql &= ",COD_CLIENTE=" & _dr!Cliente.ToString.SQL_EntreComillas("'")
-                                sql &= ",LineaProduccion=" & _dr!LineaProduccion.ToString.SQL_EntreComillas("'")
-                                sql &= ",OpOrigen=" & _dr!OrdenProd.ToString.SQL_EntreComillas("'")
-                                sql &= ",OtOrigen=" & _dr!OrdenTrabajo.ToString.SQL_EntreComillas("'")
+                                sql &= " COD_PEDIDO_VENTA=" & drPalet!CodPedido.ToString.SQL_EntreComillas("'")
+                                sql &= ",LIN_PEDIDO=" & _core.dbE.A_Integer(drPalet!LineaPedido).ToString
+                                sql &= ",COD_CLIENTE=" & drPalet!Cliente.ToString.SQL_EntreComillas("'")
+                                sql &= ",LineaProduccion=" & drPalet!LineaProduccion.ToString.SQL_EntreComillas("'")
+                                sql &= ",OpOrigen=" & drPalet!OrdenProd.ToString.SQL_EntreComillas("'")
+                                sql &= ",OtOrigen=" & drPalet!OrdenTrabajo.ToString.SQL_EntreComillas("'")
                                 sql &= ",IdContainer=" & idPaletSTR.ToString
                                 sql &= " WHERE COD_PALET=" & SSCC.SQL_EntreComillas("'")
-                                sql &= " AND COD_ARTICULO=" & _dr!CodArticulo.ToString.SQL_EntreComillas("'")
+                                sql &= " AND COD_ARTICULO=" & drPalet!CodArticulo.ToString.SQL_EntreComillas("'")
                                 Dim RegActualizados As Integer = _core.dbE.EjecutarSql(sql, False)
                                 respInfo &= " (" & RegActualizados.ToString & " registros)"
                             End If
@@ -93,10 +93,10 @@ Partial Public Class __Core
                                 Case "Definitivo"
                             End Select
                             If CambiarProduccionEnLaPlanificacion Then
-                                Dim udCaja As Integer = _db.A_Integer(_dr!UdCaja)
+                                Dim udCaja As Integer = _db.A_Integer(drPalet!UdCaja)
                                 ' For example, 12 units per box and 40 boxes give 480 units.
                                 Dim unidades As Integer = udCaja * numCajas
-                                If _core.Empresa.Produccion.PaletsAut.ActualizarProduccionEnLaPlanificacion(_dr, numCajas, unidades) Then
+                                If _core.Empresa.Produccion.PaletsAut.ActualizarProduccionEnLaPlanificacion(drPalet, numCajas, unidades) Then
                                 End If
                             End If
                             'Marcar el palet como definitivo
