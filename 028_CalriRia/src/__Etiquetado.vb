@@ -195,8 +195,7 @@ Partial Public Class __Core
                                                 SoloVistaPrevia = CInt(Linea)
                                             ElseIf Linea = "" Then
                                             Else
-                                                Dim D2 As String = Linea.Substring(0, 1).ToUpper
-                                                Select Case D2
+                                                Select Case Linea.Substring(0, 1).ToUpper
                                                     Case "T", "V"
                                                         SoloVistaPrevia = True
                                                 End Select
