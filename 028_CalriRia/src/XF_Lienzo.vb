@@ -321,7 +321,7 @@ Public Class XF_Lienzo
                 L_X.Text = e.X & " (" & X_ & ")"
                 L_Y.Text = e.Y & " (" & Y_ & ")"
             End If
-            Dim b As Boolean = False
+            Dim encontrado As Boolean = False
             For Each obj As __Objeto In _objetos
                 ' The bounds are inclusive and assume incX and incY are >= 0. An object with a
                 ' negative extent never matches, and a text (extent 0) matches only at its exact
@@ -330,12 +330,12 @@ Public Class XF_Lienzo
                     If obj.Y <= Y_ AndAlso obj.Y + obj.incY >= Y_ Then
                         If mensaje <> "" Then mensaje &= vbCrLf
                         mensaje &= obj.toolTip
-                        b = True
+                        encontrado = True
                     End If
                 End If
             Next
             ' "*" marks a hit whose objects all have empty tooltips.
-            If mensaje = "" And b Then mensaje = "*"
+            If mensaje = "" And encontrado Then mensaje = "*"
             LInfo.Text = mensaje
             Return True
         Catch ex As Exception
