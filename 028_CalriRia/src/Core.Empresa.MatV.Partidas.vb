@@ -337,8 +337,8 @@ Partial Public Class __Core
                                 End If
                             Else
                                 Dim ENT As __Logistica = __Logistica.__NuevaLogistica_CT(_core, CodArticulo, Tara, PesoNeto, 1)
-                                Dim DT As DatosTrazabilidad = _core.DimeDatosTrazabilidad(PaisOri, PaisCri, "ES", "ES", "", "", FechaNacimiento, FechaMatanza, Nothing, "", "", EsHalal)
-                                IdDescendiente = _core.Empresa.ProduccionElementos.Nuevo_MV(ENT, Id, Linea, DT, Ubicacion, "", Nothing, Nothing)
+                                Dim datosTraz As DatosTrazabilidad = _core.DimeDatosTrazabilidad(PaisOri, PaisCri, "ES", "ES", "", "", FechaNacimiento, FechaMatanza, Nothing, "", "", EsHalal)
+                                IdDescendiente = _core.Empresa.ProduccionElementos.Nuevo_MV(ENT, Id, Linea, datosTraz, Ubicacion, "", Nothing, Nothing)
                                 If IdDescendiente <> "" Then
                                     ' The line is linked to the new item through IdElem. The new
                                     ' id is returned only when this update succeeds; no step here
