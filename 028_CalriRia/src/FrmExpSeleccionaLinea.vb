@@ -174,10 +174,10 @@ Public Class FrmExpSeleccionaLinea
         Try
             If LV.SelectedItems.Count > 0 Then
 
-                Dim Emp As String = LV.SelectedItems(0).Text
+                Dim textoLinea As String = LV.SelectedItems(0).Text
                 ' Comprobamos que se ha seleccionado
-                If IsNumeric(Emp) Then
-                    z_Linea = CInt(Emp)
+                If IsNumeric(textoLinea) Then
+                    z_Linea = CInt(textoLinea)
                 Else
                     MsgBox("SELECCIONE LINEA")
                     Return False
