@@ -242,7 +242,7 @@ Public Class Util
             anular
             guardar
             flechaAbajo
-            fechaArriba
+            flechaArriba
             imprimir
             vistaPrevia
             propiedades
@@ -285,7 +285,7 @@ Public Class Util
                             Return My.Resources.Save_16x16
                         Case tiposImagen.flechaAbajo
                             Return My.Resources.ArrowDown_16x16
-                        Case tiposImagen.fechaArriba
+                        Case tiposImagen.flechaArriba
                             Return My.Resources.ArrowUp_16x16
                         Case tiposImagen.imprimir
                             Return My.Resources.Print_16x16
