@@ -138,10 +138,10 @@ Public Class __Ramas
     Dim id_ = Me.DimeId_C(CondicionUnica)
 
     If Me.BorrarRamasRol(id_) And Me.BorrarParametrosRama(id_) Then
-      MyBase.Borrar_C(CondicionUnica)
+      Return MyBase.Borrar_C(CondicionUnica)
     End If
 
-    Return MyBase.Borrar_C(CondicionUnica)
+    Return False
   End Function
 
 

@@ -82,6 +82,21 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub BorrarRamaPorCondicion_NoLaBorraSiSusVinculosSeQuedan()
+        Using b As New Base
+            Dim a = b.Auth
+            Dim idR = b.IdRama("Usuarios")
+            Dim cancelar = True
+            AddHandler a.RamasRol.BorrarAntes, Sub(condicion As String, ByRef cancela As Boolean) cancela = cancelar
+            Assert.False(a.Ramas.Borrar_C("IdRama = " & idR))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM S_Ramas WHERE IdRama = " & idR))
+            cancelar = False
+            Assert.True(a.Ramas.Borrar_C("IdRama = " & idR))
+            Assert.Equal("0|0", b.Valor("SELECT (SELECT COUNT(*) FROM S_Ramas WHERE IdRama = " & idR & ") || '|' || (SELECT COUNT(*) FROM S_RamasRol WHERE IdRama = " & idR & ")"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CortarYPegar_MueveLaRamaConSusHijosYNoUnArbol()
         Using b As New Base
             Dim a = b.Auth
