@@ -20,6 +20,10 @@ Partial Public Class Doc
         Dim EmailDestinoError As String
         ' An empty parameter turns off both the per-document emails and the final summary email.
         EmailDestinoError = _ST.Core.ParametroConfiguracion("XML_AC_DestMail")
+        ' The mail account's password comes from the parameter XML_AC_SmtpPassword; when that is
+        ' empty, the built-in one is used.
+        Dim PasswordMail As String = _ST.Core.ParametroConfiguracion("XML_AC_SmtpPassword")
+        If PasswordMail = "" Then PasswordMail = "<SMTP_PASSWORD>"
 
         ' Any text the caller passed in Info is discarded.
         Info = ""
@@ -328,7 +332,7 @@ Partial Public Class Doc
                                     MailTitulo = MailTitulo + " CON ERRORES"
                                     MailTxt = MailTxt + " CON ERRORES"
                                 End If
-                                WS.MAIL_Enviar("StrMail", "server03.distribuidora.example", "sistemas@distribuidora.example", EmailDestinoError, MailTitulo, MailTxt, , , , False, , True, 25, False, "sistemas@distribuidora.example", "<SMTP_PASSWORD>", True)
+                                WS.MAIL_Enviar("StrMail", "server03.distribuidora.example", "sistemas@distribuidora.example", EmailDestinoError, MailTitulo, MailTxt, , , , False, , True, 25, False, "sistemas@distribuidora.example", PasswordMail, True)
                             End If
                         Else
                             'El cliente o proveedor del XML está cerrado
@@ -487,7 +491,7 @@ Partial Public Class Doc
                                     MailTitulo = MailTitulo + " CON ERRORES"
                                     MailTxt = MailTxt + " CON ERRORES"
                                 End If
-                                WS.MAIL_Enviar("StrMail", "server03.distribuidora.example", "sistemas@distribuidora.example", EmailDestinoError, MailTitulo, MailTxt, , , , False, , True, 25, False, "sistemas@distribuidora.example", "<SMTP_PASSWORD>", True)
+                                WS.MAIL_Enviar("StrMail", "server03.distribuidora.example", "sistemas@distribuidora.example", EmailDestinoError, MailTitulo, MailTxt, , , , False, , True, 25, False, "sistemas@distribuidora.example", PasswordMail, True)
                             End If
                         Else
                             'Proveedor NO encontrado
@@ -540,7 +544,7 @@ Partial Public Class Doc
             ' The summary email is sent only for company code "CARP", and only when a destination
             ' address is configured.
             If _ST.Core.Sistema.Empresa.Codigo = "CARP" Then
-                Dim EM As New SL.__Email("server03.distribuidora.example", "sistemas@distribuidora.example", 25, False, "sistemas@distribuidora.example", "<SMTP_PASSWORD>", True)
+                Dim EM As New SL.__Email("server03.distribuidora.example", "sistemas@distribuidora.example", 25, False, "sistemas@distribuidora.example", PasswordMail, True)
                 EM.Enviar(EmailDestinoError, "Importación XML:" & Archivo, Info)
             End If
         End If
