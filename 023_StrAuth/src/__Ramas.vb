@@ -190,12 +190,13 @@ Public Class __Ramas
       Dim numOrden As Integer = 1
       Dim c_ = 0
 
-      ' Each parameter maps to one row keyed by IdRama and its 1-based position in Orden. An
-      ' existing row keeps its configured values; only Assembly and Tipo are refreshed.
+      ' Each parameter maps to one top-level row (no IdPadre) keyed by IdRama and its 1-based
+      ' position in Orden. An existing row keeps its configured values; only Assembly and Tipo
+      ' are refreshed.
       For Each p_ In parm
         Dim Condicion As String
         c_ = c_ + 1
-        Condicion = "IdRama=" & Id & " AND Orden=" & c_
+        Condicion = "IdRama=" & Id & " AND (IdPadre IS NULL OR IdPadre = 0) AND Orden=" & c_
         ' Only the file name of the parameter type's assembly is kept, e.g. "C:\App\Lib.dll"
         ' gives "Lib.dll".
         Dim a_ = p_.ParameterType.Assembly.Location.Split("\"c, "/"c)

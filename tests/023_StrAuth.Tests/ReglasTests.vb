@@ -145,6 +145,22 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub ParametrosDeUnaRama_NoTomanLosHijosPorLosSuyos()
+        Using b As New Base
+            Dim a = b.Auth
+            Dim idR = b.IdRama("Usuarios")
+            Dim idF = CInt(a.Formularios.Nuevo({"IdAplicacion", "Nombre", "Assembly", "Clase", "Metodo"}, {1, "Metodos", "StrAuth.exe", "StrAuth.__Auth", "DameMetodos"}))
+            a.Ramas.Actualizar(idR, {"IdFormulario"}, {idF})
+            ' The branch's first parameter has a child of its own in second place.
+            Dim p = CInt(a.ParametrosRama.Nuevo({"IdRama", "Tipo", "Orden"}, {idR, "System.Type", 1}))
+            a.ParametrosRama.Nuevo({"IdRama", "IdPadre", "Tipo", "Orden"}, {idR, p, "System.Int32", 2})
+            a.Ramas.TratamientoParametros(idR)
+            Assert.Equal("System.Int32", b.Valor("SELECT Tipo FROM S_ParametrosRama WHERE IdPadre = " & p))
+            Assert.Equal("System.String", b.Valor("SELECT Tipo FROM S_ParametrosRama WHERE IdRama = " & idR & " AND IdPadre IS NULL AND Orden = 2"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ParametrosHijosDeUnaRama_VanASusParametrosDeRama()
         Using b As New Base
             Dim a = b.Auth
