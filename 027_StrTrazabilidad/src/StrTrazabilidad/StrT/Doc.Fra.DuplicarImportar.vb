@@ -173,7 +173,7 @@ Partial Public Class Doc
                 Dim StrDbOrigen As New SW.__DB(SL.__DB.TiposConexion.MDB, DbOrigen, "", Nothing, "", "", 45, "")
                 If StrDbOrigen IsNot Nothing Then
                     Dim Sql As String = "SELECT COD_FACTURA FROM " & TablaFraCab & " ORDER BY COD_FACTURA"
-                    Dim dt As DataTable = _Sesion.Db.DataTable(Sql, Nothing, "Table", False)
+                    Dim dt As DataTable = StrDbOrigen.DataTable(Sql, Nothing, "Table", False)
                     If dt IsNot Nothing Then
                         Dim CodFra As String
                         For Each dr As DataRow In dt.Rows
