@@ -138,6 +138,23 @@ Public Class FacturacionTests
         End Using
     End Sub
 
+    ' A note in dollars at 0.5 euro each with 3 euros of green point: its invoice holds the
+    ' green point as 3 euros and as 6 dollars.
+    <Fact>
+    Public Sub Factura_EnOtraDivisa_PuntoVerdeEnLaDivisa()
+        Using b As New Base027
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Dim albs = DosAlbaranes(b, "CUSD")
+            b.Sql("DELETE FROM T_Monedas WHERE Moneda='USD'")
+            b.Sql("INSERT INTO T_Monedas (Moneda, Nombre, Abreviatura, FormatoImportes, FormatoPrecios, CambioPts, CambioEur) VALUES ('USD', 'Dólar', 'USD', '#,###,##0.00', '#,###,##0.00', 83.193, 0.5)")
+            b.Sql("UPDATE TB_PEDIDOS SET DIVISA='USD', CAMBIO_EUR=0.5, IMP_P_VERDE=3 WHERE COD_PEDIDO='" & albs(0) & "'")
+            Dim fra = StrTrazabilidad.StrT.Doc.AlbV.GenerarFactura(albs(0))
+            Assert.NotEqual("", fra)
+            Assert.Equal("3", b.Valor("SELECT IMP_P_VERDE FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            Assert.Equal("6", b.Valor("SELECT IMP_P_VERDE_DIV FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+        End Using
+    End Sub
+
     ' A purchase invoice on its own screen (as Doc.Fra opens it for a supplier's delivery note):
     ' the header is saved, with its number from the purchase series, when the lines are entered.
     <Fact>

@@ -91,7 +91,7 @@ Namespace StrTrazabilidad
             Dim T As String = TablaFraVCab
             Dim Campos() As String = {"REF_PEDIDO", "REF_ALBARAN", "NC_TERCERO", "NC_CENTRO", "NC_SECCION", "COD_PEDIDO_ORI", "ALBARAN_ORI"}
             Dim Valores() As String = {RefPed, RefAlb, NCT, NCC, NCS, PedOri, AlbOri}
-            Dim s As String = "UPDATE " & T & " SET IMP_P_VERDE_DIV=IMP_P_VERDE*1"
+            Dim s As String = "UPDATE " & T & " SET IMP_P_VERDE_DIV=IMP_P_VERDE/CAMBIO_EUR"
             For I As Integer = 0 To Campos.Length - 1
                 s &= "," & Campos(I) & "=" & _Sesion.Db.Info.FormateaValor(T, Campos(I), Valores(I), True, True, Nothing, Nothing, 0)
             Next

@@ -129,10 +129,10 @@ Namespace StrTrazabilidad.StrT
                           True, True, True, True, False, True) Then
                         Dim sSql As String
 
-                        ' Copies IMP_P_VERDE into its _DIV column unchanged, whatever CambioEur
-                        ' holds. The remaining SETs store the values held after the import.
+                        ' IMP_P_VERDE holds euros, so its _DIV column takes it divided by the invoice's
+                        ' CAMBIO_EUR. The remaining SETs store the values held after the import.
                         sSql = "UPDATE " & TablaFraVCab & " SET " & _
-                            "IMP_P_VERDE_DIV=IMP_P_VERDE*1"
+                            "IMP_P_VERDE_DIV=IMP_P_VERDE/CAMBIO_EUR"
                         sSql &= ",REF_PEDIDO=" & _Sesion.Db.Info.FormateaValor(TablaFraVCab, "REF_PEDIDO", PedidoODev2, True, True, Nothing, Nothing, 0)
                         sSql &= ",REF_ALBARAN=" & _Sesion.Db.Info.FormateaValor(TablaFraVCab, "REF_ALBARAN", CodAlbaran, True, True, Nothing, Nothing, 0)
                         sSql &= ",NC_TERCERO=" & _Sesion.Db.Info.FormateaValor(TablaFraVCab, "NC_TERCERO", CodCliente2, True, True, Nothing, Nothing, 0)
