@@ -211,4 +211,16 @@ Public Class FacturacionTests
         End Using
     End Sub
 
+    ' A year with no tables of its own in TB_TABLAS keeps the usual sales invoice tables, the
+    ' observations table among them.
+    <Fact>
+    Public Sub EjercicioSinTablasPropias_TablasDeSiempre()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TABLAS WHERE EJERCICIO='1999'")
+            Dim c = "", l = "", r = "", o = "", v = ""
+            Assert.True(StrTrazabilidad.StrT.Doc.Fra.DimeTablasEjercicio("1999", False, c, l, r, o, v))
+            Assert.Equal("TB_CABFACT TB_LINFACT TB_RESFACT TB_FACT_OBS TB_FRAV_VENC", String.Join(" ", c, l, r, o, v))
+        End Using
+    End Sub
+
 End Class

@@ -268,11 +268,10 @@ error1:
 
 					''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
-					RespuestaObs = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & PrefijoTipo & "-C'")
+					Dim TablaCab As String = _Sesion.Db.DimeValorCampo("SELECT TABLA FROM TB_TABLAS WHERE EJERCICIO='" & ComillasSql(Ejercicio) & "' AND TIPO='" & PrefijoTipo & "-C'")
 					' With no header entry for the year, the default names are returned with True.
-					' O comes back empty because RespuestaObs was overwritten by the lookup.
-					If RespuestaObs <> "" Then
-						RespuestaCab = RespuestaObs
+					If TablaCab <> "" Then
+						RespuestaCab = TablaCab
 					Else
 						O = RespuestaObs
 						R = RespuestaRes
