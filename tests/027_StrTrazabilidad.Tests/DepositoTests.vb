@@ -147,6 +147,22 @@ Public Class DepositoTests
         End Using
     End Sub
 
+    ' A deposit whose line 1 holds a weighing of 500 kg net, and a second weighing saved without
+    ' touching the deposit's lines: deleting the second leaves line 1 as it was.
+    <Fact>
+    Public Sub BorrarPesada_SinLineaEnElDeposito_NoTocaLasLineas()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_DEPO_LIN WHERE COD_DEPO='DE-W89'")
+            b.Sql("DELETE FROM TB_DEPO_ELEM WHERE COD_DEPO_E='DE-W89'")
+            Assert.NotEqual("", Doc.Depo.GrabarElemDeposito("DE-W89", Today, "A1", "Jamón", 20, 520, 10, "U1",,,, True))
+            Dim id = Doc.Depo.GrabarElemDeposito("DE-W89", Today, "A2", "Paleta", 10, 310, 5, "U1")
+            Assert.NotEqual("", id)
+            Assert.True(Doc.Depo.BorrarElemDeposito(id), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_DEPO_ELEM WHERE ID='" & id & "'"))
+            Assert.Equal("1|500|520", b.Valor("SELECT CAST(UDS AS INTEGER) || '|' || CAST(KGS AS INTEGER) || '|' || CAST(BRUTO_LIN AS INTEGER) FROM TB_DEPO_LIN WHERE COD_DEPO='DE-W89' AND NUM_LINEA=1"))
+        End Using
+    End Sub
+
     ' The masters the jobs name, as Mantenimiento leaves them: two articles, customer type CLI and
     ' customers C1-C4 with their centre 1.
     Private Shared Sub Maestros(b As Base027)

@@ -151,9 +151,9 @@ Namespace StrTrazabilidad.StrT
 
                 ' Subtracts this weighing's contribution from its deposit-note line before
                 ' anything is deleted. For example, Bruto 120 and Tara 20 take 1 unit, 100 net,
-                ' 120 gross and the packages off the line.
+                ' 120 gross and the packages off the line. A weighing on no line (0) takes nothing.
                 _Sesion.Db.Transaccion("B")
-                If IncrementaLineaDepo(CodDepo, Linea, -1, -Neto, -Bruto, -Bultos) Then
+                If Linea = 0 OrElse IncrementaLineaDepo(CodDepo, Linea, -1, -Neto, -Bruto, -Bultos) Then
                     ' Processes and the element row are removed only after the line has been
                     ' decremented. On any failure the result is False.
                     _Sesion.Depositos.DepProcesos.BorrarProcesos(IdDepo)
@@ -200,8 +200,8 @@ Namespace StrTrazabilidad.StrT
                     End If
 
                     ' Placeholder line number. Before the commit it is replaced by the note line
-                    ' returned from ActualizaLineaDepo; without ModificarAlbaran it stays 1.
-                    Dim NumLineaElem As Integer = 1
+                    ' returned from ActualizaLineaDepo; without ModificarAlbaran it stays 0, no line.
+                    Dim NumLineaElem As Integer = 0
                     Dim Sql As String = "INSERT INTO TB_DEPO_ELEM () VALUES ()"
                     Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "ID", NewID, True)
                     Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, "FECHA_ENTRADA", _Sesion.Db.SQL.A_Fecha(Fecha, False), False)
