@@ -51,18 +51,21 @@ Namespace StrTrazabilidad.StrT
                         End If
 
                         ' The note's balance movements are removed before the header is stamped as
-                        ' cancelled.
+                        ' cancelled, in one transaction with that stamp.
+                        _Sesion.Db.Transaccion("B")
                         _ST.Core.Empresa.Almacen.PorSaldos.EliminarMovimientos(CalriRia.__Core.__Empresa.__Almacen.__PorSaldos.TiposMov.AV, CodPedido)
 
                         ' Cancellation is recorded in FECHA_ANULACION, and EstaAnulado treats a
                         ' note as cancelled only when that column holds a date.
                         sql = "UPDATE " + _ST.Core.Empresa.Docs.TablaAlbVCab + " SET FECHA_ANULACION=" + _Sesion.Db.SQL.A_Fecha(_ST.Core.Fecha, True) + ",ANULADO_POR=" + _Sesion.Db.SQL.PonComillas(_ST.Usuario) + ",OBSERVACIONES=" + _Sesion.Db.SQL.PonComillas(ObservacionesFinales) + sql + " WHERE COD_PEDIDO=" + _Sesion.Db.SQL.PonComillas(CodPedido)
                         If _Sesion.Db.EjecutarSql(sql) Then
-                            Anular = True
+                            Anular = _Sesion.Db.Transaccion("C")
                             Exit Function
                         End If
+                        _Sesion.Db.Transaccion("R")
                     End If
                 Catch ex As Exception
+                    _Sesion.Db.Transaccion("R")
                     MostrarError(ex)
                 End Try
             End Function
