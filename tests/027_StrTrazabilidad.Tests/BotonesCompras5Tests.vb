@@ -132,6 +132,28 @@ Public Class BotonesCompras5Tests
         End Using
     End Sub
 
+    ' A transfer of two tables whose second one fails (its row, article W96A, is already in
+    ' ARTICULOS): Ejecutar reports the failed row and the first table's row does not stay.
+    <Fact>
+    Public Sub Traspaso_ConFallo_NoDejaLoTraspasado()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_GASTOS_COMPRAS")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W96A'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W96A', 'Articulo W96')")
+            b.Sql("DELETE FROM TB_TRASPASOS WHERE CODIGO='W96T'")
+            b.Sql("DELETE FROM TB_TRASPASO_LIN WHERE CODIGO='W96T'")
+            b.Sql("INSERT INTO TB_TRASPASOS (CODIGO) VALUES ('W96T')")
+            b.Sql("INSERT INTO TB_TRASPASO_LIN (CODIGO, LINEA, SQL1, CAMPO_ORIGEN, TABLA_DESTINO, CAMPO_DESTINO) VALUES " &
+                  "('W96T', 1, 'SELECT CODIGO FROM TB_TRASPASOS WHERE CODIGO=''W96T''', 'CODIGO', 'TB_GASTOS_COMPRAS', 'COD_PEDIDO'), " &
+                  "('W96T', 2, 'SELECT Cod_Articulo FROM ARTICULOS WHERE Cod_Articulo=''W96A''', 'Cod_Articulo', 'ARTICULOS', 'Cod_Articulo')")
+            Dim f = b.Mostrar(New StrTrazabilidad.FTraspasos)
+            Ctrl(f, "TTraspaso").Text = "W96T"
+            Base027.Clic(Base027.Ctl(f, "BEjecutar"))
+            Assert.Contains(b.Dialogos.Vistos, Function(x) x.Contains("Fallo al guardar registro"))
+            Assert.Equal("0", b.Valor("SELECT COUNT(*) FROM TB_GASTOS_COMPRAS"))
+        End Using
+    End Sub
+
     ' A transfer whose destination is another database's connection string (ODBC, the SQLite driver
     ' on the second company's file) keeps that text, shown as the definition's destination, and
     ' Ejecutar writes its line there: the definition's own code copied into that database.

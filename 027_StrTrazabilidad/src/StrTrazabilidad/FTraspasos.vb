@@ -159,18 +159,19 @@ Public Class FTraspasos
                 Acc1Fallo = R(6).ToString
                 Acc2Fallo = R(7).ToString
 
-                _Sesion.Db.Transaccion("B")
+                ' The transaction is on the destination's connection, which writes the rows.
+                DbDest.Transaccion("B")
                 Ok = Me.EjecLineasTraspaso(CodTraspaso, DbOrig, DbDest, Var1, Var2, Var3, Var4, Var5)
                 If Ok Then
                     ' All three success actions run whatever each one returns, and all run before
                     ' the commit.
                     Me.EjecutaAccion(DbOrig, DbDest, Acc1Ok) : Me.EjecutaAccion(DbOrig, DbDest, Acc2Ok) : Me.EjecutaAccion(DbOrig, DbDest, Acc3Ok)
-                    _Sesion.Db.Transaccion("C")
+                    DbDest.Transaccion("C")
                     Return True
                 Else
-                    ' Failure actions run before the rollback.
+                    ' Failure actions run after the rollback, so what they write stays.
+                    DbDest.Transaccion("R")
                     Me.EjecutaAccion(DbOrig, DbDest, Acc1Fallo) : Me.EjecutaAccion(DbOrig, DbDest, Acc2Fallo)
-                    _Sesion.Db.Transaccion("R")
                     Return False
                 End If
             Else
