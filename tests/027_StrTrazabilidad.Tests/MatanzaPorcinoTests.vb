@@ -157,6 +157,35 @@ Public Class MatanzaPorcinoTests
         End Using
     End Sub
 
+    ' Matanza › Porcino › Romaneo listed for supplier GP75, then the supplier changed to GP76 and
+    ' a saved romaneo listing chosen: the listing shows GP76's carcasses, the ones its totals count.
+    <Fact>
+    Public Sub Romaneo_ListadoElegido_ConElFiltroCambiado()
+        Using b As New Base027
+            Try
+                Partida(b, "GP75", "LP75")
+                Partida(b, "GP76", "LP76")
+                b.Sql("DELETE FROM D_Listados WHERE Codigo='RP75'")
+                b.Sql("INSERT INTO D_Listados (Codigo, Nombre, Tipo, Orden, ISql) VALUES ('RP75', 'Partidas', 'RomP', 1, 'SELECT M.ID, M.PARTIDA AS PartidaListado FROM {M} M{WFiltro} ORDER BY M.ID')")
+                Dim m = Principal(b)
+                Base027.Clic(Base027.Ctl(m, "MatPRomaneoMenuItem"))
+                Dim f = Base027.Abierto("FMatanzaPorcino")
+                DirectCast(Base027.Ctl(f, "TCodTercero"), TextBox).Text = "GP75"
+                Base027.Clic(Base027.Ctl(f, "BRellenar"))
+                DirectCast(Base027.Ctl(f, "TCodTercero"), TextBox).Text = "GP76"
+                Dim co = DirectCast(Base027.Ctl(f, "CoLista"), ComboBox)
+                co.SelectedIndex = co.Items.IndexOf("RP75: Partidas")
+                Dim v = DirectCast(DirectCast(Base027.Ctl(f, "GridControl1"), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                Dim partidas = String.Join(",", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetRowCellValue(i, "PartidaListado").ToString))
+                f.Close()
+                Assert.True(partidas = "LP76,LP76,LP76", partidas & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                b.Sql("DELETE FROM D_Listados WHERE Codigo='RP75'")
+                b.ST.Modulos.CambiarActivacion("Matanza_Porcino", False, "CLAVE_ACTIVACION")
+            End Try
+        End Using
+    End Sub
+
     ' Matanza › Porcino › Liquidaciones, Borrar of a settlement whose slaughter type keeps its
     ' carcasses in a table of its own: the settlement goes, and those carcasses lose its code.
     <Fact>

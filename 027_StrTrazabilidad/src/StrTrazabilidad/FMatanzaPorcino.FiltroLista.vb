@@ -339,6 +339,8 @@ Partial Public Class FMatanzaPorcino
                 SSQL = SqlDefecto()
             Else
                 SSQL = _ST.Core.Herramientas.Listados.DimeInstruccionSql(CodLista, Formato_DS)
+                ' The listing takes the filter of the current fields, as SqlDefecto does.
+                _UltimoFiltro = DimeFiltro("M")
                 Call CorrigeSqlListado(SSQL, Formato_DS)
             End If
 
@@ -374,8 +376,8 @@ Partial Public Class FMatanzaPorcino
     Public Function CorrigeSqlListado(ByRef SSQL As String, Formatos_DS As String) As Boolean
         Try
             SSQL = SSQL.Replace("{M}", _TablaMat)
-            ' _UltimoFiltro holds the filter built by the most recent SqlDefecto call, not one
-            ' built here.
+            ' _UltimoFiltro holds the filter built by the most recent SqlDefecto call or RellenaLV,
+            ' not one built here.
             SSQL = SSQL.Replace("{Filtro}", _UltimoFiltro)
             ' With no filter, {WFiltro} and {AFiltro} become empty, so the listing SQL never ends
             ' in a bare WHERE or AND.
