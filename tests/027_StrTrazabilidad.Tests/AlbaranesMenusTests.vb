@@ -65,6 +65,30 @@ Public Class AlbaranesMenusTests
         End Using
     End Sub
 
+    ' Selección › Exportar a SGI with the SGI and Ross templates set (StrSincro templates that
+    ' copy the order into EMP2): the order exported through SGI's template goes through Ross's next.
+    <Fact>
+    Public Sub Compras_ExportarSgi_ExportadoTambienARoss()
+        Using b As New Base027
+            Dim cod As String = ""
+            Dim l = ListaConPedido(b, cod)
+            Dim tabla = StrTrazabilidad.StrT.Doc.AlbC.Tabla()
+            b.Empresa2()
+            PlantillaSincro(b, "HS1", "SGI", "C.COD_PEDIDO,C.COD_TERCERO", tabla & " C", tabla, "COD_PEDIDO")
+            PlantillaSincro(b, "HR1", "Ross", "C.COD_PEDIDO,C.COD_TERCERO", tabla & " C", "TB_PEDIDOS", "COD_PEDIDO")
+            Parametros(b, {"AlbCSincroSGI", "HS1"}, {"AlbCSincroRoss", "HR1"})
+            Base027.Clic(Base027.Ctl(l, "ExportarSgiMenuItem"))
+            Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            Dim enEmp2 = Function(t As String) SL.__DB.__A_Texto(e2.DimeValorCampo("SELECT COD_TERCERO FROM " & t & " WHERE COD_PEDIDO='" & cod & "'"))
+            Dim sgi = enEmp2(tabla), ross = enEmp2("TB_PEDIDOS")
+            e2.Conexion.Close()
+            b.Empresa2(False)
+            Parametros(b, {"AlbCSincroSGI", Nothing}, {"AlbCSincroRoss", Nothing})
+            Assert.True(sgi = "PM1", String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("PM1", ross)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Compras_CambiarValorDeCampo_EnLaSeleccion()
         Using b As New Base027

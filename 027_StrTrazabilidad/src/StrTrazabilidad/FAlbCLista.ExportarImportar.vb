@@ -113,6 +113,7 @@ Partial Class FAlbCLista
             LM.NuevaLinea(nTraspasados & " pedidos traspasados correctamente")
             If nFallos > 0 Then LM.NuevaLinea(nFallos & " ERRORES **** ")
             LM.ShowDialog()
+            Return nFallos = 0
         Catch ex As Exception
             MostrarError(ex, "")
         End Try
