@@ -76,6 +76,27 @@ Public Class EsquemaTests
         End Using
     End Sub
 
+    ' A label for an element going to dispatch whose order has no delivery note yet: the
+    ' delivery-note field is left empty and the rest of the label stays.
+    <Fact>
+    Public Sub Elemento_EtiquetaConCampoDeAlbaranSinAlbaran_QuedaVacio()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_PEDIDOS WHERE COD_PEDIDO='PSA88'")
+            Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            Dim t = GetType(StrTrazabilidad.FOpPesaje).Assembly.GetType("StrTrazabilidad.Elemento")
+            Dim e = Activator.CreateInstance(t)
+            t.GetField("_Destino", bf).SetValue(e, "Expedicion")
+            t.GetProperty("DestinoDetalle").SetValue(e, "PSA88")
+            Dim args As Object() = {"Alb {AlbV:COD_PEDIDO} lote 7"}
+            Dim hilo As New Threading.Thread(Sub() t.GetMethod("ReemplazaValoresAlbV", bf).Invoke(e, args))
+            hilo.Start()
+            Dim acabo = hilo.Join(10000)
+            If Not acabo Then hilo.Abort()
+            Assert.True(acabo)
+            Assert.Equal("Alb  lote 7", args(0))
+        End Using
+    End Sub
+
     ' Datos básicos de COMPRAS › Observaciones de recepción: the list, ordered by its code.
     <Fact>
     Public Sub ObservacionesDeRecepcion_Lista()

@@ -289,17 +289,18 @@ Partial Friend Class Elemento
                     If Campo = "" Then Exit Do
                     Dim sql = "SELECT " & Campo & " FROM " & _ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_PEDIDO=" & _Sesion.Db.SQL.PonComillas(CodPedido)
                     Dim d() = _Sesion.Db.DimeValorCampos(sql)
+                    ' Without a delivery note header row the placeholder is cleared.
+                    Dim resul As String = ""
                     If d IsNot Nothing Then
-                        Dim resul As String
                         If Formato = "" Then
                             resul = d(0).ToString
                         Else
                             resul = Format(d(0), Formato)
                         End If
-                        ' Every occurrence of this exact placeholder is replaced at once. The loop
-                        ' then looks for the next different placeholder.
-                        FormatoEti = FormatoEti.Replace("{AlbV:" & txtEntreLlaves & "}", resul)
                     End If
+                    ' Every occurrence of this exact placeholder is replaced at once. The loop
+                    ' then looks for the next different placeholder.
+                    FormatoEti = FormatoEti.Replace("{AlbV:" & txtEntreLlaves & "}", resul)
                 Loop
             End If
         Catch ex As Exception
