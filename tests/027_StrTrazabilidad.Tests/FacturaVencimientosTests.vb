@@ -49,6 +49,23 @@ Public Class FacturaVencimientosTests
         End Using
     End Sub
 
+    ' Cobrar on the chosen instalment opens the invoice's payment window; the payment accepted
+    ' there (the whole 6.05) is stored and leaves nothing pending.
+    <Fact>
+    Public Sub Vencimiento_CobrarRegistraElCobroDeLaFactura()
+        Using b As New Base027
+            Dim fra = ""
+            Dim f = Ficha(b, "CVT4", fra)
+            DirectCast(Base027.Ctl(f, "TabControlPie"), TabControl).SelectedIndex = 1
+            Base027.Pausa()
+            DirectCast(Base027.Ctl(f, "LVVencimientos"), ListView).Items(0).Selected = True
+            b.Dialogos.Acciones("FFraCobro") = Sub(w) Base027.Clic(w.AcceptButton)
+            Base027.Clic(Base027.Ctl(f, "TSB_VencimientoCobro"))
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM TB_COBROS WHERE COD_FACTURA='" & fra & "'"))
+            Assert.Equal("0", b.Valor("SELECT IMPORTE_PENDIENTE FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+        End Using
+    End Sub
+
     ' Nuevo 3.02 on the invoice of 6.05: the first instalment (no payment) keeps the rest, each
     ' in its currency and in euros.
     <Fact>

@@ -31,7 +31,7 @@ Partial Public Class FFra
                 Case ""
 
                 Case Else
-                    StrT.Doc.Fra.Vencimientos.Editar(EsCompra, CodFra, CInt(Id))
+                    StrT.Doc.Fra.PantallaCobro(EsCompra, CodFra, CInt(Id))
                     RellenaFRA()
             End Select
 
