@@ -34,7 +34,7 @@ Partial Public Class __Core
                                  ByVal DatoCentro As String,
                                  Optional ByRef CodTercero As String = "", Optional ByRef CodCentro As String = "",
                                  Optional ByRef TipoTercero As String = "", Optional ByRef NombreTercero As String = "", Optional ByRef NombreCentro As String = "",
-                                 Optional ByVal RegIva As String = "", Optional ByRef CodIva As String = "", Optional ByRef PDto1 As Double = 0, Optional ByRef PDto2 As Double = 0, Optional ByRef PDto3 As Double = 0,
+                                 Optional ByRef RegIva As String = "", Optional ByRef CodIva As String = "", Optional ByRef PDto1 As Double = 0, Optional ByRef PDto2 As Double = 0, Optional ByRef PDto3 As Double = 0,
                                  Optional ByRef PRappel As Double = 0, Optional ByRef PProntoPago As Double = 0,
                                  Optional ByRef FormaPago As String = "", Optional ByRef Tarifa As String = "", Optional ByRef Moneda As String = "",
                                  Optional ByRef AplicarTasas As Boolean = False, Optional ByRef CentroCoste As String = "",

@@ -15,4 +15,21 @@ Public Class TercerosTests
         End Using
     End Sub
 
+    ' A supplier's centre with its own purchase tax regime gives that regime, in place of the
+    ' supplier's, to the document that looks the centre up.
+    <Fact>
+    Public Sub UnCentroDaSuRegimenDeIvaDeCompra()
+        Using b As New Base
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='WP6'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('WP6', 'Granjas', 'P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='PC6'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_P, SITUACION, REGIVACOMPRA) VALUES ('PC6', 'Granja Centros', 'WP6', 'A', 'G')")
+            b.Sql("DELETE FROM TB_CENTROS WHERE COD_TERCERO='PC6'")
+            b.Sql("INSERT INTO TB_CENTROS (COD_TIPO, COD_TERCERO, COD_CENTRO, NOMBRE, RegIvaCompra) VALUES ('WP6', 'PC6', '01', 'Nave Norte', 'E')")
+            Dim codigo As String = "PC6", regIva As String = ""
+            Assert.Equal(1, b.Core.Empresa.Terceros.DimeTerceroCentro(True, "", "01", codigo, RegIva:=regIva))
+            Assert.Equal("E", regIva)
+        End Using
+    End Sub
+
 End Class
