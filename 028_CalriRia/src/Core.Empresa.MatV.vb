@@ -252,7 +252,7 @@ Partial Public Class __Core
                     ' fechaCalculo prices at the current time.
                     If fechaCalculo = Nothing Then fechaCalculo = Now
                     Sql = "SELECT PrecioEur,PlusTercero,Formula,Formato FROM " & Me.Tabla
-                    Sql &= " WHERE IdTarifa=" & idTarifa.ToString
+                    Sql &= " WHERE IdTarifa=" & idTarifa.ToString & " AND FechaAnulacion IS NULL"
                     ' Validity is ValidoDesde <= date < ValidoHasta, with NULL meaning unbounded.
                     ' ActualizarPrecio relies on this: a closed row and its successor share one
                     ' date, and exactly one of them matches.
