@@ -109,7 +109,8 @@ Public Class FrmSeleccionarLote
     End Sub
 
     Private Sub BOrigen_Click(sender As Object, e As EventArgs) Handles BOrigen.Click, LOrigen.Click
-        _core.Empresa.Paises.Seleccionar("PAIS_ORIGEN", False, True)
+        Dim pais As String = _core.Empresa.Paises.Seleccionar("PAIS_ORIGEN", False, True)
+        If pais <> "" Then TOrigen.Text = pais
     End Sub
 
     Private Sub BCancelar_Click(sender As Object, e As EventArgs) Handles BCancelar.Click

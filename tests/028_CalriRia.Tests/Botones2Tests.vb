@@ -75,4 +75,28 @@ Public Class Botones2Tests
         End Using
     End Sub
 
+    ' The origin-country button of the lot selection writes the chosen country into its box, and
+    ' accepting hands it back to the caller.
+    <Fact>
+    Public Sub SeleccionarLote_ElBotonDeOrigenEscribeElPaisElegido()
+        Using b As New Base
+            b.Sql("DELETE FROM Sistema..L_Paises WHERE Pais='W6'")
+            b.Sql("INSERT INTO Sistema..L_Paises (Pais, Nombre, PaisOrigen) VALUES ('W6', 'Pais W6', 1)")
+            Dim f = b.Mostrar(New FrmSeleccionarLote(b.Core) With {.z_VerOrigen = True})
+            b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                    DirectCast(Base.Ctl(s, "TFiltro"), Control).Text = "Pais W6"
+                                                    Base.Llamar(s, "Aceptar")
+                                                    s.DialogResult = DialogResult.OK
+                                                End Sub
+            Base.Clic(Base.Ctl(f, "BOrigen"))
+            Dim fin = Now.AddSeconds(5)
+            Do While Texto(f, "TOrigen") = "" AndAlso Now < fin
+                Base.Pausa(100)
+            Loop
+            Assert.Equal("W6", Texto(f, "TOrigen"))
+            Base.Clic(Base.Ctl(f, "BAceptar"))
+            Assert.Equal("W6", f.z_PaisOrigen)
+        End Using
+    End Sub
+
 End Class
