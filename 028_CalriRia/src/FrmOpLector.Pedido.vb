@@ -177,7 +177,7 @@ Partial Public Class FrmOpLector
             CodPedido = CodPedido.Replace("S", "5")
             ' In EXPEDICION mode the scan stamps the shipping date on the order instead of opening
             ' it. Any other mode treats the code as an order to load.
-            Select Case LPedido.Text
+            Select Case LOperacion.Text
                 Case "EXPEDICION"
                     Dim Sql As String = "UPDATE " & _core.Empresa.Docs.TablaAlbVCab & " SET FECHA_EXPEDICION=" & _core.dbE.SQL.A_Fecha(Now, True) & " WHERE COD_PEDIDO=" & _core.dbE.SQL.PonComillas(CodPedido)
                     ' Calcula runs before the UPDATE, so it does not see the new FECHA_EXPEDICION.
