@@ -51,6 +51,7 @@ Public Class __Documentos
                     If Me.Actualizar(IdDoc, {"Plantilla"}, {plantilla}) Then
                         _te.RegistrarLogLista(listaLog, "Plantilla asignada: " & plantilla)
                         n += 1
+                        Exit For
                     Else
                         respInfo = "Error asignando plantilla " & plantilla & " a IdDoc=" & IdDoc
                         Return False

@@ -33,6 +33,18 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub UnDocumentoQueCumpleVariasPlantillasTomaLaPrimeraPorOrden()
+        B.PlantillaFacturas()
+        B.Plantilla("TODO", "")
+        Dim id = B.Te.Documentos.NuevoDocumento(B.Factura("f.pdf", "F-1"))
+        Dim info = ""
+
+        Assert.True(B.Te.Documentos.AsignarPlantilla(id, info))
+        Assert.Equal("1 plantillas asignadas", info)
+        Assert.Equal("FACT", B.Documento(id)("Plantilla"))
+    End Sub
+
+    <Fact>
     Public Sub CamposPorAreaYPorTextoConExpresionRegular()
         B.PlantillaFacturas()
         B.Campo("FACT", "LINEA", "", "", "Cliente:\s*(.+)")
