@@ -218,9 +218,9 @@ Public Class FPropiedadesControl
             ' box.
             If fila("ANCHOR") IsNot Nothing Then
                 Dim anchor As String = fila("ANCHOR").ToString
-                If InStr(anchor, "L") > 0 Then ChAnclaL.Checked = True
+                ChAnclaL.Checked = InStr(anchor, "L") > 0
                 If InStr(anchor, "R") > 0 Then ChAnclaR.Checked = True
-                If InStr(anchor, "T") > 0 Then ChAnclaT.Checked = True
+                ChAnclaT.Checked = InStr(anchor, "T") > 0
                 If InStr(anchor, "B") > 0 Then ChAnclaB.Checked = True
             End If
             Dim alineacion As String = fila("ALINEACION").ToString

@@ -83,6 +83,18 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub LasPropiedadesDeUnControlAncladoSoloALaDerechaLoGuardanIgual()
+        Dim db = NuevaDb("t_ancla")
+        Dim g = GadgetDefinido(db, "Lote")
+        db.EjecutarSql("UPDATE ZG_CONTROL SET ANCHOR='R' WHERE CODIGO='P' AND CONTROL=1")
+        Using d As New Dialogos(Sub(f) Pulsar(f, "ToolStrip1", "TSB_Aceptar"))
+            Assert.True(g.PantallaPropiedadesControl("1"))
+            Assert.Single(d.Vistos)
+        End Using
+        Assert.Equal("R", db.DimeValorCampo("SELECT ANCHOR FROM ZG_CONTROL WHERE CODIGO='P' AND CONTROL=1").ToString)
+    End Sub
+
+    <Fact>
     Public Sub ElAdministradorListaLosPanelesYAbreUnoParaDisenarlo()
         Dim db = NuevaDb("t_fmain")
         GadgetDefinido(db, "{{SQL:SELECT COUNT(*) FROM T_PESADAS}} lotes")
