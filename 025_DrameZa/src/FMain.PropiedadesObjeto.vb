@@ -289,9 +289,9 @@ Partial Public Class FMain
             If MsgBox(Pregunta, MsgBoxStyle.YesNo) = vbYes Then
                 Dim clave As String = "kaka"
                 If StrInputBox("Clave del administrador SYSTEM:", clave, False, False, "", False, False, False, True) Then
-                    ' The key is compared in upper case. On a mismatch nothing happens and no
-                    ' message is shown.
-                    If clave.ToUpper = "MANAGER" Then
+                    ' The key is the ClaveAdministrador setting of the program's .config, compared
+                    ' in upper case. On a mismatch nothing happens and no message is shown.
+                    If clave.ToUpper = SL.Sistema.Archivo.Configuracion.LeerParametro("ClaveAdministrador").ToUpper Then
                         Dim ci As New ControlImpresion(_db)
                         Dim resultado As String = ""
                         ci.CrearVistasInformes(resultado)

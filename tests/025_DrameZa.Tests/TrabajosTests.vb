@@ -269,6 +269,32 @@ Public Class TrabajosTests
         End Using
     End Sub
 
+    ' Crear vista a otra base de datos, confirmed and given the administrator key of the settings
+    ' (App.config): the list of databases to hold the views opens.
+    <Fact>
+    Public Sub CrearVistas_ConLaClaveDeLaConfiguracionPideLaBaseDeDatos()
+        Using b As New Base
+            Using f As New FMain(b.Db, "CLI")
+                f.Show()
+                Dim lista = False
+                Base.Cuando("MessageBoxForm", Sub(m)
+                                                  Base.Cuando("XF_Inputbox", Sub(i)
+                                                                                 Base.Cuando("FGridLista", Sub(g)
+                                                                                                               lista = True
+                                                                                                               g.Close()
+                                                                                                           End Sub)
+                                                                                 Base.Controles(i).First(Function(c) c.Name = "TRespuesta").Text = "SUPERVISOR"
+                                                                                 CType(Base.Controles(i).First(Function(c) c.Name = "BAceptar"), Button).PerformClick()
+                                                                             End Sub)
+                                                  m.DialogResult = DialogResult.Yes
+                                                  m.Close()
+                                              End Sub)
+                CType(GetType(FMain).GetProperty("CrearVistaAOtraBaseDeDatosMenuItem", bf).GetValue(f), ToolStripItem).PerformClick()
+                Assert.True(lista)
+            End Using
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Xml_ExportaEImportaConOtroCodigo()
         Using b As New Base
