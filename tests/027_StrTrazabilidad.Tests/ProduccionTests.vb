@@ -530,4 +530,18 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' A finished product saved with its classification (E): the row of the finished-product table
+    ' keeps that text.
+    <Fact>
+    Public Sub ProductoTerminado_ConClasificacion_SeGrabaConElla()
+        Using b As New Base027
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W91P'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, TIPO_PRECIO) VALUES ('W91P', 'Lomo W91', 0)")
+            b.Sql("DELETE FROM " & b.ST.Core.Empresa.TablaPT & " WHERE COD_ARTICULO='W91P'")
+            Dim id = StrTrazabilidad.Elemento.PT.GrabarProductoTerminado(Today, "W91P", 0.5, 10.5, 1, OmitirMensajes:=True, Clasificacion:="E")
+            Assert.True(id <> "", String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("E", b.Valor("SELECT CLASIFICACION FROM " & b.ST.Core.Empresa.TablaPT & " WHERE ID='" & id & "'"))
+        End Using
+    End Sub
+
 End Class

@@ -5096,6 +5096,9 @@ CREATE TABLE TB_PRODUCTO_T (
     Provisional bit,
     LIN_PEDIDO int,
     ArticuloExp varchar(20),
+    -- Expiry and preferred-consumption dates, which saving a finished product writes.
+    FECHA_CAD datetime,
+    FECHA_PREF datetime,
     PRIMARY KEY (ID)
 );
 

@@ -169,7 +169,7 @@ Partial Friend Class Elemento
                 SQL_INSERT = Sesion.Db.SQL.ColocarCampoINSERT(SQL_INSERT, "COD_TICKET", CodTicket, True)
                 SQL_INSERT = Sesion.Db.SQL.ColocarCampoINSERT(SQL_INSERT, "ETI_EAN13", EtiEan13, True)
                 SQL_INSERT = Sesion.Db.SQL.ColocarCampoINSERT(SQL_INSERT, "Cont_ET", Format(ContEt, ""), False)
-                SQL_INSERT = Sesion.Db.SQL.ColocarCampoINSERT(SQL_INSERT, "CLASIFICACION", Clasificacion, False)
+                SQL_INSERT = Sesion.Db.SQL.ColocarCampoINSERT(SQL_INSERT, "CLASIFICACION", Clasificacion, True)
                 ' CInt(True) is -1 in VB, so Math.Abs stores 1 for True and 0 for False.
                 SQL_INSERT = Sesion.Db.SQL.ColocarCampoINSERT(SQL_INSERT, "Provisional", Math.Abs(CInt(Provisional)).ToString, False)
 
