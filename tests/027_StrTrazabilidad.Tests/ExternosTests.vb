@@ -91,6 +91,25 @@ Public Class ExternosTests
         End Using
     End Sub
 
+    ' The mailbox holds order BZ-0001 of CE1 with a line of ED1 and one of an article that does
+    ' not exist: the order and its good line are saved, and importing the mailbox again saves
+    ' them no second time.
+    <Fact>
+    Public Sub Buzon_ConUnaLineaQueFalla_LoGrabadoNoSeGrabaOtraVez()
+        Using b As New Base027
+            DatosEdi(b)
+            StrTrazabilidad.StrT.Doc.Buzon.Vaciar()
+            b.Sql("INSERT INTO TB_ALBV_CAB_BUZON (COD_PEDIDO, FECHA_PEDIDO, FECHA_ENTREGA, REF_PEDIDO, DIVISA, COD_TERCERO, COD_CENTRO, TIPO_TERCERO, PORC_DTO1, DELEGACION) VALUES ('BZ-0001', '2026-12-12', '2026-12-12', 'REF-BZ', 'EUR', 'CE1', '', 'CLE', 0, '01')")
+            b.Sql("INSERT INTO TB_ALBV_LIN_BUZON (LINEA, COD_PEDIDO, COD_ARTICULO, CONCEPTO, DESCRIPCION, UD, KG, PRECIO, PORC_DTO_LIN) VALUES (1, 'BZ-0001', 'ED1', '', '', '0', 12.5, 7.5, 0), (2, 'BZ-0001', 'W93X', '', '', '0', 3, 4.2, 0)")
+            Dim lista As New SW.FListaMensajes
+            StrTrazabilidad.StrT.Doc.Buzon.ImportarPedidos(lista)
+            StrTrazabilidad.StrT.Doc.Buzon.ImportarPedidos(lista)
+            Dim docs = b.ST.Core.Empresa.Docs
+            Assert.Equal("CE1", b.Valor("SELECT COD_TERCERO FROM " & docs.TablaAlbVCab & " WHERE COD_PEDIDO='BZ-0001'"))
+            Assert.Equal("ED1", b.Valor("SELECT GROUP_CONCAT(COD_ARTICULO) FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='BZ-0001'"))
+        End Using
+    End Sub
+
     ' A RECADV (receipt advice) of delivery note ALB-RC1: header (type 352), one package and the
     ' line of article EAN 8410000000019 ordered 12, accepted 10.
     Private Shared Sub RecAdv(b As Base027, tipo As String)

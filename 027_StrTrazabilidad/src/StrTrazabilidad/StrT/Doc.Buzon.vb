@@ -71,6 +71,8 @@ Partial Public Class Doc
                             Errores = True
                         Else
                             NumPeds += 1
+                            ' A saved header leaves the inbox, so a later import saves only what failed.
+                            _Sesion.Db.EjecutarSqlParametros("DELETE FROM TB_ALBV_CAB_BUZON WHERE COD_PEDIDO={0}", {RDat("COD_PEDIDO")})
                         End If
                     Next
                 End If
@@ -113,14 +115,16 @@ Partial Public Class Doc
                         If Resul = 0 Then
                             FLog.NuevaLinea("ERROR AL GRABAR LINEA " & CodigoPed & "_" & Resul)
                             Errores = True
+                        Else
+                            _Sesion.Db.EjecutarSqlParametros("DELETE FROM TB_ALBV_LIN_BUZON WHERE COD_PEDIDO={0} AND LINEA={1}", {R("COD_PEDIDO"), R("LINEA")})
                         End If
                     Next
                     'Ponemos Udsv_Edi ultimo pedido
                     CalcularUnidadesEdi(CodigoPedOld)
                 End If
 
-                ' If any header or line failed, the inbox is kept and the function falls through,
-                ' returning the Integer default of 0. An exception also returns 0.
+                ' If any header or line failed, the inbox keeps what failed and the function falls
+                ' through, returning the Integer default of 0. An exception also returns 0.
                 If Not Errores Then
                     FLog.NuevaLinea(NumPeds & " pedidos importados del buzón correctamente")
                     Vaciar(FLog)
