@@ -147,4 +147,36 @@ Public Class MenuPrincipal2Tests
         End Using
     End Sub
 
+    ' Almacén › Etiquetas de posición: label W95E chosen, location W95U and 2 digits of position
+    ' give one label per prefix (A1, A2), each with the location and its prefix in its fields.
+    <Fact>
+    Public Sub EtiquetasDePosicion_CadaUnaLlevaSuUbicacionYPosicion()
+        Using b As New Base027
+            Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "ubic-etiquetas-" & Guid.NewGuid.ToString("N"))
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM UBICACION WHERE Cod_Ubicacion='W95U'")
+                b.Sql("DELETE FROM TB_POSICIONES WHERE UBICACION='W95U'")
+                b.Sql("INSERT INTO UBICACION (Cod_Ubicacion, Nombre, CH_Por_Posiciones) VALUES ('W95U', 'Cámara W95', 1)")
+                b.Sql("INSERT INTO TB_POSICIONES (UBICACION, POSICION) VALUES ('W95U', 'A1-01'), ('W95U', 'A1-02'), ('W95U', 'A2-01')")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='W95E'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido) VALUES ('W95E', 'Posición', '^XA^FD{UBICACION} {POSICION}^FS^XZ')")
+                Dim m = b.Mostrar(New LorvaRa.FMain)
+                b.Dialogos.Acciones("FSeleccion") = Sub(s)
+                                                        Elegir(b, "W95U")
+                                                        DirectCast(Base027.Ctl(s, "TFiltro"), Control).Text = "W95E"
+                                                        Base027.Llamar(s, "Aceptar")
+                                                        s.DialogResult = DialogResult.OK
+                                                    End Sub
+                b.Dialogos.Acciones("Form") = Sub(w) Responder(w, "2")
+                Base027.Clic(Base027.Ctl(m, "AlmacenEtiquetasDePosicionMenuItem"))
+                Base027.Pausa(500)
+                Dim etiquetas = IO.Directory.GetFiles(carpeta).Select(Function(a) IO.File.ReadAllText(a)).OrderBy(Function(t) t).ToArray()
+                Assert.True({"^XA^FDW95U A1^FS^XZ", "^XA^FDW95U A2^FS^XZ"}.SequenceEqual(etiquetas), String.Join(" | ", etiquetas) & " // " & String.Join(" / ", b.Dialogos.Vistos))
+            Finally
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
 End Class

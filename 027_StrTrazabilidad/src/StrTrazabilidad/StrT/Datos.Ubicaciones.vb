@@ -242,9 +242,12 @@ Partial Public Class Datos
                             MiStr = Formato
                             Ubicacion = MiDR(0).ToString
                             If Index = 1 Then Substitucion = MiDR(1).ToString
+                            ' {UBICACION} takes the row's location and {POSICION} its position prefix.
+                            MiStr = MiStr.Replace("{UBICACION}", Ubicacion)
+                            If Index = 1 Then MiStr = MiStr.Replace("{POSICION}", Substitucion)
 
                             Dim Elem As New Elemento
-                            Elem.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Ubicacion, MiStr, Formato)
+                            Elem.SacarEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Ubicacion, FormatoSeleccion, MiStr)
                         Next
                     End If
                     MsgBox(NumImpresos & " ETIQUETAS IMPRESAS")
