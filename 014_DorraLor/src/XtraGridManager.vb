@@ -1914,6 +1914,8 @@ Public Class XtraGridManager
             If SelectionBackColor = Color.Black Then
                 RemoveHandler GridV.RowCellStyle, AddressOf GridView1_RowCellStyle
             Else
+                ' Taken off first, so a list filled again keeps a single painter.
+                RemoveHandler GridV.RowCellStyle, AddressOf GridView1_RowCellStyle
                 AddHandler GridV.RowCellStyle, AddressOf GridView1_RowCellStyle
             End If
         Catch ex As System.Exception

@@ -189,4 +189,27 @@ Public Class ReglasTests
         Assert.Equal(nota, c.Text)
     End Sub
 
+    ' Black switches the selection colour off, also when the list has been filled again.
+    <Fact>
+    Public Sub ElNegroQuitaElColorDeSeleccionTrasRehacerLaLista()
+        Dim db = NuevaDb("r_seleccion")
+        Dim grid As New DevExpress.XtraGrid.GridControl()
+        Dim vista As New DevExpress.XtraGrid.Views.Grid.GridView()
+        grid.MainView = vista
+        Dim f As New Form
+        f.Controls.Add(grid)
+        Mostrar(f)
+        Dim g As New XtraGridManager(grid, db)
+        Assert.True(g.RellenaLista("SELECT Codigo,Nombre FROM T_Prueba"))
+        Assert.True(g.RellenaLista("SELECT Codigo,Nombre FROM T_Prueba"))
+        g.CambiarColorFondoSeleccion(Color.Black)
+        vista.FocusedRowHandle = 0
+        vista.SelectRow(0)
+        Dim fondo As Color? = Nothing
+        AddHandler vista.RowCellStyle, Sub(s, e) fondo = e.Appearance.BackColor
+        Dim celda = grid.Controls.OfType(Of DataGridView).Single.Rows(0).Cells(0).FormattedValue
+        Assert.NotEqual(Color.Black, fondo.Value)
+        f.Close()
+    End Sub
+
 End Class
