@@ -517,10 +517,13 @@ Public Class XtraGridManager
     End Function
     Public Function DimeDV() As DataView
         Dim DV As DataView
-        ' This sets the RowFilter of the table's shared DefaultView to the grid's active filter,
-        ' so every other user of DefaultView sees the same filter.
-        DV = DimeDT.DefaultView
-        DV.RowFilter = GridV.ActiveFilterString
+        ' The rows the grid shows, in its order: Filtro and the grid's own filters are already
+        ' applied, and the table's shared DefaultView is left as it is.
+        Dim DT As DataTable = DimeDT.Clone
+        For i = 0 To GridV.RowCount - 1
+            DT.ImportRow(GridV.GetDataRow(i))
+        Next
+        DV = New DataView(DT)
         Return DV
     End Function
     Public Function DimeDataTable(ByVal SSQL As String, Optional DS As DataSet = Nothing, Optional ByVal Nombre As String = "Table") As DataTable

@@ -212,4 +212,22 @@ Public Class ReglasTests
         f.Close()
     End Sub
 
+    ' The pivot gets the rows the list shows: its own filter and the grid's text condition.
+    <Fact>
+    Public Sub LaTablaDinamicaRecibeLasFilasQueMuestraLaLista()
+        Dim db = NuevaDb("r_pivot")
+        Dim grid As New DevExpress.XtraGrid.GridControl()
+        Dim vista As New DevExpress.XtraGrid.Views.Grid.GridView()
+        grid.MainView = vista
+        Dim f As New Form
+        f.Controls.Add(grid)
+        Mostrar(f)
+        Dim g As New XtraGridManager(grid, db) With {.Filtro = "Importe > 2"}
+        Assert.True(g.RellenaLista("SELECT Codigo,Nombre,Importe FROM T_Prueba"))
+        vista.ActiveFilterString = "Contains([Nombre], 'o')"
+        Dim filas = g.DimeDV().ToTable
+        Assert.Equal({"A1", "B2"}, filas.Rows.Cast(Of DataRow).Select(Function(r) r("Codigo").ToString).OrderBy(Function(c) c).ToArray)
+        f.Close()
+    End Sub
+
 End Class
