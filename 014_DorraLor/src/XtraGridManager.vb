@@ -83,16 +83,16 @@ Public Class XtraGridManager
             ' A column that is not in the editable list always reads as unchanged.
             Dim indice As Integer = MEC_DimeIndiceColumnaCambios(indiceAbsolutoColumna)
             If indice < 0 Then Return False
-            ' rowHandle must lie within the row count captured when editing started, because the
-            ' flag array is sized once at that moment.
-            Return _MEC_cambiosCeldas(rowHandle, indice)
+            ' Flags are kept by the record's place in the data source, so they stay with their record
+            ' when the grid is sorted or filtered. The array is sized once when editing starts.
+            Return _MEC_cambiosCeldas(GridV.GetDataSourceRowIndex(rowHandle), indice)
         End Get
     End Property
     ReadOnly Property MEC_CeldaCambiada(rowHandle As Integer, campo As String) As Boolean
         Get
             Dim indice As Integer = MEC_DimeIndiceColumnaCambios(campo)
             If indice < 0 Then Return False
-            Return _MEC_cambiosCeldas(rowHandle, indice)
+            Return _MEC_cambiosCeldas(GridV.GetDataSourceRowIndex(rowHandle), indice)
         End Get
     End Property
     Private Sub MEC_GridView_CellValueChanged_ModoEdicionColumnas(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
@@ -101,7 +101,7 @@ Public Class XtraGridManager
             ' that editing carries on.
             Dim indice As Integer = MEC_DimeIndiceColumnaCambios(e.Column.AbsoluteIndex)
             If indice >= 0 Then
-                _MEC_cambiosCeldas(e.RowHandle, indice) = True
+                _MEC_cambiosCeldas(GridV.GetDataSourceRowIndex(e.RowHandle), indice) = True
             End If
         Catch ex As System.Exception
         End Try
@@ -291,9 +291,9 @@ Public Class XtraGridManager
             If numeroColumnasEditables > 0 Then existeColumnaEditable = True
 
             If editando AndAlso existeColumnaEditable Then
-                ' Flags are sized rows by editable columns, e.g. 50 rows and 2 fields give a 50 by
-                ' 2 array. Each ReDim clears any earlier flags.
-                ReDim _MEC_cambiosCeldas(GridV.RowCount - 1, numeroColumnasEditables - 1)
+                ' Flags are sized the table's rows by editable columns, e.g. 50 rows and 2 fields give
+                ' a 50 by 2 array. Each ReDim clears any earlier flags.
+                ReDim _MEC_cambiosCeldas(DimeDT.Rows.Count - 1, numeroColumnasEditables - 1)
                 AddHandler GridV.RowCellStyle, AddressOf MEC_gridView_RowCellStyle_CeldaCambiada
                 'Ejecutado cada vez que cambia de valor una celda a causa de la edición
                 AddHandler GridV.CellValueChanged, AddressOf MEC_GridView_CellValueChanged_ModoEdicionColumnas

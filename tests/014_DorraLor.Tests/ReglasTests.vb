@@ -230,4 +230,24 @@ Public Class ReglasTests
         f.Close()
     End Sub
 
+    ' An amount changed while editing columns stays marked on its own record when the list is sorted.
+    <Fact>
+    Public Sub UnImporteCambiadoSigueMarcadoEnSuRegistroAlOrdenar()
+        Dim db = NuevaDb("r_edicioncolumnas")
+        Dim grid As New DevExpress.XtraGrid.GridControl()
+        Dim vista As New DevExpress.XtraGrid.Views.Grid.GridView()
+        grid.MainView = vista
+        Dim f As New Form
+        f.Controls.Add(grid)
+        Mostrar(f)
+        Dim g As New XtraGridManager(grid, db)
+        Assert.True(g.RellenaLista("SELECT Codigo,Nombre,Importe FROM T_Prueba ORDER BY Codigo"))
+        Assert.True(g.MEC_IniciarEdicionColumnas("Importe"))
+        vista.SetRowCellValue(0, "Importe", 99)
+        vista.Columns("Nombre").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+        Dim cambiados = Enumerable.Range(0, vista.RowCount).Where(Function(i) g.MEC_CeldaCambiada(i, "Importe"))
+        Assert.Equal({"A1"}, cambiados.Select(Function(i) vista.GetRowCellValue(i, "Codigo").ToString).ToArray)
+        f.Close()
+    End Sub
+
 End Class
