@@ -520,7 +520,7 @@ Public Class XtraGridManager
         ' The rows the grid shows, in its order: Filtro and the grid's own filters are already
         ' applied, and the table's shared DefaultView is left as it is.
         Dim DT As DataTable = DimeDT.Clone
-        For i = 0 To GridV.RowCount - 1
+        For i = 0 To GridV.DataRowCount - 1
             DT.ImportRow(GridV.GetDataRow(i))
         Next
         DV = New DataView(DT)

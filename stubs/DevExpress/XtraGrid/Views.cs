@@ -199,6 +199,8 @@ namespace DevExpress.XtraGrid.Views.Base
         internal DataGridView Grid => GridControl?.Grid;
         protected override bool IsEditable() => OptionsBehavior.Editable && !OptionsBehavior.ReadOnly;
         public override int RowCount => Grid == null || Source == null ? 0 : Grid.Rows.Count - (Grid.AllowUserToAddRows ? 1 : 0);
+        // Data rows only; this grid shows no group rows, so it is the row count.
+        public int DataRowCount => RowCount;
 
         internal override void Detach() { Unhook(); }
 
