@@ -268,7 +268,8 @@ Partial Public Class Datos
                 Dim dv As Object() = DimeDatos(CodTercero, "REMOTO_TIPOCLI,REMOTO_TIPOPRO,REMOTO_TERCERO,REMOTO_INTERNO,REMOTO_CENTRO")
                 ' Returns False when the party has no row.
                 If dv Is Nothing Then Return False
-                RespTipoRemoto = dv(0).ToString
+                ' A type of kind P (supplier) takes the remote supplier type, any other the remote client type.
+                RespTipoRemoto = If(ModGlobal._ST.Core.Empresa.TiposTercero.DimeTipoCorto(TipoTercero) = "P", dv(1), dv(0)).ToString
                 RespTerceroRemoto = dv(2).ToString
                 RespTercInternoRemoto = dv(3).ToString
                 RespCentroRemoto = dv(4).ToString
