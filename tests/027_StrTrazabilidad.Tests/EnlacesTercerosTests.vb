@@ -134,4 +134,36 @@ Public Class EnlacesTercerosTests
         End Using
     End Sub
 
+    ' Exportar a otra empresa to a company whose database has no third parties' table: the log tells
+    ' the third party failed, not that it went well.
+    <Fact>
+    Public Sub Lista_ExportarAOtraEmpresa_SinTablaDeTercerosDiceElFallo()
+        Using b As New Base027
+            b.Empresa2()
+            Dim destino As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            destino.EjecutarSql("DROP TABLE TB_TERCEROS", False)
+            destino.Conexion.Close()
+            Tercero(b, "T946")
+            Dim f = ListaTerceros(b, "T946")
+            f.GridView2.SelectRow(0)
+            b.Dialogos.Acciones("FEmpresaSeleccionar") = Sub(d)
+                                                             CerradorDialogos.Todos(d).OfType(Of ListView).First.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "EMP2").Selected = True
+                                                             Base027.Clic(d.AcceptButton)
+                                                         End Sub
+            ' The error shows its window, as in the program.
+            SW.Util.lanzarExcepcion = False
+            Try
+                Base027.Clic(f.ExportarAOtraEmpresaMenuItem)
+                Base027.Pausa()
+            Finally
+                SW.Util.lanzarExcepcion = True
+            End Try
+            Dim texto = Application.OpenForms.OfType(Of SW.FListaMensajes).Last.TextoLineas
+            b.Empresa2(False)
+            Application.OpenForms.OfType(Of SW.FListaMensajes).ToList.ForEach(Sub(w) w.Close())
+            Assert.Contains("FALLO T946", texto)
+            Assert.DoesNotContain("Ok: T946", texto)
+        End Using
+    End Sub
+
 End Class

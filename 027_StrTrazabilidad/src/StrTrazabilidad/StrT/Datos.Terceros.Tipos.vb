@@ -200,14 +200,16 @@ Namespace StrTrazabilidad.StrT
                 ' The same filter is used for the partner table and the centres table, so only
                 ' this partner's rows are synchronised.
                 Dim Where As String = "COD_TERCERO = " & _Sesion.Db.SQL.PonComillas(CodTercero)
-                SW.__DB.__SincronizarTablas(_Sesion.Db, StrDbRemoto, "TB_TERCEROS", "TB_TERCEROS", "COD_TERCERO", "*", Where)
+                ' No row copied means the partner did not reach the remote database.
+                If SW.__DB.__SincronizarTablas(_Sesion.Db, StrDbRemoto, "TB_TERCEROS", "TB_TERCEROS", "COD_TERCERO", "*", Where) = 0 Then Msg = "no copiado"
                 If (FLog IsNot Nothing) Then
                     If (Not Msg = "") Then
                         Exportar = True
-                        FLog.NuevaLinea(" ***  FALLO CENTROS " & CodTercero & " " & Msg)
+                        FLog.NuevaLinea(" ***  FALLO " & CodTercero & " " & Msg)
+                    Else
+                        ' Ok is written only when the partner was copied.
+                        FLog.NuevaLinea("· Ok: " & CodTercero)
                     End If
-                    ' This line is written whenever a log is supplied.
-                    FLog.NuevaLinea("· Ok: " & CodTercero)
                 End If
 
                 ' Centros
@@ -215,8 +217,10 @@ Namespace StrTrazabilidad.StrT
                 ' The centres table is keyed by COD_TERCERO, COD_CENTRO and COD_TIPO. What the
                 ' sync returns goes back to the caller through ContCentros.
                 ContCentros = SW.__DB.__SincronizarTablas(_Sesion.Db, StrDbRemoto, "TB_CENTROS", "TB_CENTROS", "COD_TERCERO,COD_CENTRO,COD_TIPO", "*", Where)
+                ' Fewer centres copied than the partner has here means some did not reach it.
+                If ContCentros < _Sesion.Db.A_Integer(_Sesion.Db.DimeValorCampo("SELECT COUNT(*) FROM TB_CENTROS WHERE " & Where)) Then Msg = "no copiados"
                 If (Not Msg = "") Then
-                    If (FLog IsNot Nothing) Then FLog.NuevaLinea(" ***  FALLO " & CodTercero & " " & Msg)
+                    If (FLog IsNot Nothing) Then FLog.NuevaLinea(" ***  FALLO CENTROS " & CodTercero & " " & Msg)
                     Exportar = True
                 End If
 
