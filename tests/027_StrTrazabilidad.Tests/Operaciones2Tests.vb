@@ -102,4 +102,55 @@ Public Class Operaciones2Tests
         End Using
     End Sub
 
+    ' Rec. una expedición de otra delegación: a shipment once imported is not offered again, so it
+    ' cannot be imported twice.
+    <Fact>
+    Public Sub Recepcion_ExpedicionDeOtraDelegacion_YaImportadaNoSeOfreceOtraVez()
+        Using b As New Base027
+            b.Empresa2()
+            Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            e2.EjecutarSql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE) VALUES ('W5MR', 'Lomo remoto')", False)
+            e2.EjecutarSql("INSERT INTO TB_PEDIDOS (COD_PEDIDO, SIGES_CDSERIE, SIGES_CDNUMERO, COD_TERCERO, NOMBRE_TERCERO, FECHA_ENTREGA, FECHA_CIERRE, TOTAL_UDS, TOTAL_KGS) VALUES ('W5MV1', 'V', '1', 'W5MC', 'Delegacion 1', GETDATE(), GETDATE(), 2, 20.5)", False)
+            e2.EjecutarSql("INSERT INTO TB_ELEM_PEDIDO (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, CONCEPTO, DESCRIPCION, UD_REAL, KG_REAL, Precio) VALUES ('W5MV1', 1, 'W5MR', 'Lomo', 'Lomo remoto', 2, 20.5, 3)", False)
+            e2.Conexion.Close()
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='W5P'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, Tipo, SERIE_ALBARAN) VALUES ('W5P', 'Delegaciones', 'P', 'W5')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='W5MP'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_DEFECTO, SITUACION) VALUES ('W5MP', 'Delegacion 2', 'W5P', 'A')")
+            b.Sql("DELETE FROM ARTICULOS WHERE COD_ARTICULO='W5ML'")
+            b.Sql("INSERT INTO ARTICULOS (COD_ARTICULO, NOMBRE, TIPO_PRECIO) VALUES ('W5ML', 'Lomo', 0)")
+            b.Sql("DELETE FROM UT_CodigosAlternativos WHERE CodigoOrigen='W5ML'")
+            b.Sql("INSERT INTO UT_CodigosAlternativos (Maestro, Tipo, CodigoOrigen, CodigoAlternativo) VALUES ('Articulos', 'EMP2', 'W5ML', 'W5MR')")
+            b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='AC' AND Serie='W5'")
+            b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('AC', 'W5', 'EMP1', '01', '9999', 0, 0, 1)")
+            Parametros(b, {"CodPro_EMP2", "W5MP"}, {"TipoPro_EMP2", "W5P"}, {"Cliente_EMP2", "W5MC"})
+            Dim op = b.Mostrar(New StrTrazabilidad.FrmOperaciones(b.ST.Core))
+            Dim emp2 As Action(Of Form) = Sub(d)
+                                              CerradorDialogos.Todos(d).OfType(Of ListView).First.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "EMP2").Selected = True
+                                              Base027.Clic(d.AcceptButton)
+                                          End Sub
+            b.Dialogos.Acciones("FEmpresaSeleccionar") = emp2
+            ElegirEnLista(b, "W5MV1")
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Base027.Clic(Base027.Ctl(op, "BRecExpedicionDeOtraDelegacion"))
+            Base027.Pausa()
+            Dim importados = b.Valor("SELECT COUNT(*) FROM TB_ALBC_CAB WHERE COD_TERCERO='W5MP'")
+            ' The import opened again: what its list offers.
+            b.Dialogos.Acciones("FEmpresaSeleccionar") = emp2
+            Dim ofrecida As String = ""
+            b.Dialogos.Acciones("FGridLista") = Sub(f)
+                                                    Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                    ofrecida = If(Enumerable.Range(0, v.RowCount).Any(Function(i) v.GetDataRow(i)(0).ToString = "W5MV1"), "sí", "no")
+                                                    f.Close()
+                                                End Sub
+            Base027.Clic(Base027.Ctl(op, "BRecExpedicionDeOtraDelegacion"))
+            Base027.Pausa()
+            op.Close()
+            Parametros(b, {"CodPro_EMP2", Nothing}, {"TipoPro_EMP2", Nothing}, {"Cliente_EMP2", Nothing})
+            b.Empresa2(False)
+            Assert.True("1" = importados, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True("no" = ofrecida, ofrecida & ": " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
 End Class

@@ -70,7 +70,7 @@ Namespace StrTrazabilidad.StrT
 
             ''' <summary>
             ''' Needs a company with a connection and the supplier parameters. It works against two
-            ''' databases: reads and article-code updates go to the origin, and the new note and
+            ''' databases: reads, article-code updates and the export mark go to the origin, and the new note and
             ''' stock records go to the current session.
             ''' </summary>
             Public Shared Function ImportarExpedicionDeOtraConexion() As Boolean
@@ -291,6 +291,9 @@ Namespace StrTrazabilidad.StrT
                                             MsgBox("Error creando la cabecera del albarán")
                                             Return False
                                         End If
+                                        ' The shipment is marked exported in the origin, so the
+                                        ' selection above does not offer it again.
+                                        dbEmpresa.EjecutarSqlParametros("UPDATE TB_PEDIDOS SET FECHA_EXP={0},EXPORTADO=1,USU_EXP={1} WHERE COD_PEDIDO={2}", {Now, _ST.Usuario, codPedido})
                                         ' Totals are recalculated only after the lines and the
                                         ' packing list are in place.
                                         _ST.Core.Empresa.Docs.AlbC.Calcular(CodNuevo)
