@@ -166,4 +166,27 @@ Public Class BotonesVarios6Tests
         End Using
     End Sub
 
+    ' The weighing list of a purchase order printed in its format (AlbCFmtListaPesadas) tells that
+    ' it printed.
+    <Fact>
+    Public Sub Compras_ListaDePesadasImpresa_DiceQueSeImprimio()
+        Using b As New Base027
+            Dim cab = StrTrazabilidad.StrT.Doc.AlbC.Tabla("C")
+            b.Sql("DELETE FROM " & cab & " WHERE COD_PEDIDO='HJ8-1'")
+            b.Sql("INSERT INTO " & cab & " (COD_PEDIDO, SERIE, NUMERO, EMPRESA, DELEGACION, EJERCICIO, COD_TERCERO, FECHA_PEDIDO, TIPO) " &
+                  "VALUES ('HJ8-1', 'PA', 8, 'EMP1', '" & b.ST.Core.Sistema.Empresa.Delegacion & "', '" & Today.Year & "', 'HJ8P', '" & Format(Today, "yyyy-MM-dd") & "', 'D')")
+            Informe(b, "HJ8C", cab, "COD_PEDIDO")
+            Parametros(b, {"AlbCFmtListaPesadas", "HJ8C"})
+            Dim conf As New DrameZa.ControlImpresion.ConfiguracionImpresion
+            b.Dialogos.Acciones("FOpcionesImpresion") = Sub(o) Base027.Clic(Base027.Ctl(o, "BAceptar"))
+            Assert.True(DrameZa.ControlImpresion.FijarOpcionesImpresion(conf))
+            Dim antes = Base027.Trabajos()
+            Dim impresa = StrTrazabilidad.StrT.Doc.AlbC.ImprimeListaPesadas("HJ8-1", conf, True)
+            Esperar(antes + 1)
+            Parametros(b, {"AlbCFmtListaPesadas", Nothing})
+            Assert.True(antes + 1 = Base027.Trabajos(), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.True(impresa)
+        End Using
+    End Sub
+
 End Class

@@ -23,7 +23,7 @@ Partial Public Class Doc
                         MsgBox("No se ha definido el formato de impresión. Parámetro: AlbCFmtListaPesadas")
                     End If
                 Else
-                    Doc.AlbC.ImprimeDocumento(Id_AlbC, Formato, Conf, , NoFinalizar, StrInf)
+                    Return Doc.AlbC.ImprimeDocumento(Id_AlbC, Formato, Conf, , NoFinalizar, StrInf)
                 End If
             Catch ex As Exception
                 MostrarError(ex, "")
