@@ -56,15 +56,15 @@ Partial Public Class StrVisor
 
     Public Function IniciarVisor(logistica_ As __Logistica) As Boolean
         Try
-            ' These settings are read through the field before it is assigned below. When called
-            ' from the core overload, the field already holds the same object created there.
-            Dim numIntentos_s = _Logistica.Core.ParametroConfiguracion("BasculaNumIntentos")
+            ' These settings are read through the given logistics object, since the field is
+            ' only assigned below.
+            Dim numIntentos_s = logistica_.Core.ParametroConfiguracion("BasculaNumIntentos")
             Dim numIntentos = numIntentos_s.A_Integer
             ' A setting of zero or less falls back to 3 attempts.
             If numIntentos <= 0 Then numIntentos = 3
             TReintentos.Text = numIntentos.ToString()
 
-            Dim numMilisegundosReintento_s = _Logistica.Core.ParametroConfiguracion("BasculaReintento_ms")
+            Dim numMilisegundosReintento_s = logistica_.Core.ParametroConfiguracion("BasculaReintento_ms")
             Dim numMilisegundosReintento = 300
             ' Only a numeric setting replaces the 300 ms default pause between attempts.
             If IsNumeric(numMilisegundosReintento_s) Then numMilisegundosReintento = numMilisegundosReintento_s.A_Integer

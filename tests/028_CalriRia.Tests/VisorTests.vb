@@ -14,4 +14,18 @@ Public Class VisorTests
         End Using
     End Sub
 
+    ' A viewer started straight from a weighing already made up starts and works on that weighing.
+    <Fact>
+    Public Sub UnVisorSeIniciaConUnaPesadaYaPreparada()
+        Using b As New Base
+            b.Sql("DELETE FROM TB_BASCULAS")
+            Dim f = b.Mostrar(New Form)
+            Dim v As New StrVisor
+            f.Controls.Add(v)
+            Dim l As New __Logistica(b.Core, __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.PL, 0, "", 1, "", 0, 0, 0, False)
+            Assert.True(v.IniciarVisor(l))
+            Assert.Same(l, v.Logistica)
+        End Using
+    End Sub
+
 End Class
