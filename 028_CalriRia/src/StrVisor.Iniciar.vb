@@ -244,7 +244,7 @@ Partial Public Class StrVisor
         End Try
     End Sub
 
-    Private Sub BTipoCaja_Click(sender As Object, e As EventArgs) Handles BTipoCaja.Click, LLTipoCaja.Click
+    Private Sub BTipoCaja_Click(sender As Object, e As EventArgs) Handles BTipoCaja.Click
         Try
             Me._Logistica.WinPantallaPreguntarTipoCaja()
         Catch ex As Exception

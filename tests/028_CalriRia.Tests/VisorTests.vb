@@ -28,4 +28,18 @@ Public Class VisorTests
         End Using
     End Sub
 
+    ' Touching the box type caption asks for the box type once.
+    <Fact>
+    Public Sub ElRotuloDelTipoDeCajaPreguntaUnaSolaVez()
+        Using b As New Base
+            b.Sql("DELETE FROM TB_BASCULAS")
+            Dim f = b.Mostrar(New FrmVisor(b.Core))
+            Dim v As StrVisor = Base.Ctl(f, "StrVisor1")
+            v.Logistica = New __Logistica(b.Core, __Core.__Empresa.__Produccion.__TiposRegistros.tiposRegistro.CJ, 0, "", 0, "", 1, 0, 0, False)
+            b.Dialogos.Vistos.Clear()
+            Base.Clic(Base.Ctl(v, "LLTipoCaja"))
+            Assert.Equal(1, b.Dialogos.Vistos.Count)
+        End Using
+    End Sub
+
 End Class
