@@ -330,7 +330,8 @@ Partial Public Class __Core
 
                             ' A non-empty CentroNombre from this lookup is taken as the blocked
                             ' mark. The warning and icon appear, but loading carries on. Further
-                            ' down, the icon is hidden again once the type is known.
+                            ' down, once the type is known, the icon is hidden only for a partner
+                            ' that is not blocked.
                             If CentroNombre <> "" Then
                                 MsgBox("EL TERCERO ESTÁ BLOQUEADO")
                                 If _ImBloqueo IsNot Nothing Then _ImBloqueo.Visible = True
@@ -392,7 +393,7 @@ Partial Public Class __Core
                                 Return False
                             End If
 
-                            If _ImBloqueo IsNot Nothing Then _ImBloqueo.Visible = False
+                            If _ImBloqueo IsNot Nothing AndAlso CentroNombre = "" Then _ImBloqueo.Visible = False
 
                             Dim iTer As String = ""
                             Dim iCen As String = ""

@@ -32,4 +32,22 @@ Public Class TercerosTests
         End Using
     End Sub
 
+    ' A blocked supplier of a known type, entered on a document, shows the blocked mark.
+    <Fact>
+    Public Sub UnProveedorBloqueadoMuestraLaMarcaDeBloqueo()
+        Using b As New Base
+            b.Sql("DELETE FROM TB_TIPOS_TERCERO WHERE COD_TIPO_TERCERO='WP7'")
+            b.Sql("INSERT INTO TB_TIPOS_TERCERO (COD_TIPO_TERCERO, DS_TIPO, TIPO) VALUES ('WP7', 'Granjas', 'P')")
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='PB7'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, COD_TIPO_P, SITUACION, FECHA_BLOQUEO) VALUES ('PB7', 'Granja Bloqueada', 'WP7', 'A', '2026-01-10 00:00:00')")
+            Dim f = b.Mostrar(New Form)
+            Dim tercero As New TextBox With {.Text = "PB7"}, bloqueo As New PictureBox With {.Visible = False}
+            f.Controls.AddRange({tercero, bloqueo})
+            Dim ev As New __Core.__Empresa.__Terceros.__EventosTercero(b.Core)
+            ev.AsignarEventos(True, "P", New Button, New Label, New Button, tercero, New Button, New TextBox, Nothing, Nothing, New Label, New Label, Nothing, Nothing, bloqueo)
+            ev.ColocaTercero(True)
+            Assert.True(bloqueo.Visible)
+        End Using
+    End Sub
+
 End Class
