@@ -92,8 +92,9 @@ Partial Public Class __Core
                             ' is copied back into the ConceptoPredefinido argument.
                             If ConceptoPredefinido <> "" Then NombreArti = ConceptoPredefinido Else ConceptoPredefinido = NombreArti
                         Else
-                            ' Every path in this branch returns 0, so no line is inserted when the
-                            ' article name comes back empty.
+                            ' Without a fallback article that has a name, 0 is returned and no line
+                            ' is inserted. Otherwise the line takes the fallback article and the
+                            ' unknown code as its concept.
                             Dim vieja As String = CodArt
                             CodArt = _core.ParametroConfiguracion("AlbVArticuloFalloImp")
                             If CodArt = "" Then
@@ -106,7 +107,6 @@ Partial Public Class __Core
                                 Return 0
                             End If
                             NombreArti = vieja
-                            Return 0
                         End If
                         Dim Estado As String = _core.Empresa.Articulos.ValorCampo(CodArt, "Estado").ToString
 

@@ -92,6 +92,25 @@ Public Class AlbVTests
         End Using
     End Sub
 
+    ' An order line added to an order for an article with no name is saved with the article the
+    ' settings give for that case, its concept keeping the code that came in.
+    <Fact>
+    Public Sub UnaLineaDePedidoDeUnArticuloSinNombreSeGrabaConElArticuloDeRecambio()
+        Using b As New Base
+            Datos(b)
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('FALLO', 'X9')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre, FAMILIA) VALUES ('FALLO', 'Artículo sin definir', ''), ('X9', '', '')")
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='AlbVArticuloFalloImp'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('AlbVArticuloFalloImp', 'FALLO', '*', '*', '*')")
+            Dim f = b.Mostrar(New FAlbVEditar(b.Core) With {._CodigoPedido = "", ._CodTercero = "C1", ._CodCentro = "", ._TipoTercero = "CLI", ._EsPedido = False, ._EsAlbaranDirecto = True})
+            Base.Llamar(f, "BLineas_Click", Base.Ctl(f, "BLineas"), EventArgs.Empty)
+            Dim cod = f._CodigoPedido
+            f.Dispose()
+            Assert.Equal(1, b.Core.Empresa.Docs.AlbV.GrabarLineaPedido(cod, CodArt:="X9", UdsPedido:=1, KgsPedido:=12.5, Precio:=4))
+            Assert.Equal("FALLO|X9", b.Valor("SELECT COD_ARTICULO || '|' || CONCEPTO FROM " & b.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "'"))
+        End Using
+    End Sub
+
     ' The jobs the default printer has completed: the number of the last one, as CUPS keeps only the
     ' last 500 in its history.
     Private Shared Function Trabajos() As Integer
