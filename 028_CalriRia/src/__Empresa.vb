@@ -236,15 +236,6 @@ Partial Public Class __Core
                 Public Overrides Function Borrar_C(CondicionUnica As String) As Boolean
                     Dim codPedido As String
                     codPedido = DimeCodigo(CondicionUnica)
-                    Dim origen As String
-                    origen = ValorCampo_s(codPedido, "Origen", False)
-                    ' Only orders whose Origen is "MQ_V" have maquila lot marks to undo.
-                    If origen = "MQ_V" Then
-                        _core.Empresa.MatV.Partidas.QuitarMarcaPartidasMaquila(codPedido, False)
-                    End If
-                    ' Maquila lot marks and AV stock movements are removed before BorrarRegistros
-                    ' opens its transaction.
-                    _core.Empresa.Almacen.PorSaldos.EliminarMovimientos(__Almacen.__PorSaldos.TiposMov.AV, codPedido)
 
                     Dim bOK As Boolean
                     bOK = BorrarRegistros(codPedido)
@@ -389,6 +380,14 @@ Partial Public Class __Core
                             ' Everything from here down to the header delete is committed or
                             ' rolled back together in Finally.
                             _DB.Transaccion("B")
+
+                            Dim origen As String
+                            origen = ValorCampo_s(codPedido, "Origen", False)
+                            ' Only orders whose Origen is "MQ_V" have maquila lot marks to undo.
+                            If origen = "MQ_V" Then
+                                _core.Empresa.MatV.Partidas.QuitarMarcaPartidasMaquila(codPedido, False)
+                            End If
+                            _core.Empresa.Almacen.PorSaldos.EliminarMovimientos(__Almacen.__PorSaldos.TiposMov.AV, codPedido)
 
                             If oRowAlbV IsNot Nothing Then
                                 _core.Conexion.Eventos_P.EjecutarEvento("Doc_" & DocTipo, "Borrar", oRowAlbV)

@@ -111,6 +111,31 @@ Public Class AlbVTests
         End Using
     End Sub
 
+    ' An order whose delete does not go through stays whole: here an event of the order's delete
+    ' takes its header away first, so the order's own delete finds none and all is undone, its
+    ' stock movement as well.
+    <Fact>
+    Public Sub UnPedidoQueNoSeLlegaABorrarConservaSusMovimientosDeAlmacen()
+        Using b As New Base
+            Datos(b)
+            Dim f = b.Mostrar(New FAlbVEditar(b.Core) With {._CodigoPedido = "", ._CodTercero = "C1", ._CodCentro = "", ._TipoTercero = "CLI", ._EsPedido = False, ._EsAlbaranDirecto = True})
+            Base.Llamar(f, "BLineas_Click", Base.Ctl(f, "BLineas"), EventArgs.Empty)
+            Dim cod = f._CodigoPedido
+            f.Dispose()
+            Dim tipo = __Core.__Empresa.__Almacen.__PorSaldos.TiposMov.AV
+            Assert.True(b.Core.Empresa.Almacen.PorSaldos.RegistrarNuevoMovimiento("ALM1", #1/10/2026#, tipo, cod, "A1", 1, 12.5, 0, "", ""))
+            Dim tabla = b.Core.Empresa.Docs.TablaAlbVCab
+            b.Sql("DELETE FROM UT_Eventos WHERE Tipo='Doc_PedV'")
+            b.Sql("INSERT INTO UT_Eventos (Tipo, Desencadenador, Nombre, Accion, Orden) VALUES ('Doc_PedV', 'Borrar', 'Archivar', 'DELETE FROM " & tabla & " WHERE COD_PEDIDO={COD_PEDIDO}', 1)")
+            Try
+                Assert.False(b.Core.Empresa.Docs.AlbV.BorrarWin(cod, False))
+            Finally
+                b.Sql("DELETE FROM UT_Eventos WHERE Tipo='Doc_PedV'")
+            End Try
+            Assert.Equal("1|1", b.Valor("SELECT (SELECT COUNT(*) FROM " & tabla & " WHERE COD_PEDIDO='" & cod & "') || '|' || (SELECT COUNT(*) FROM AL_Movim WHERE TipoMov='AV' AND Documento='" & cod & "')"))
+        End Using
+    End Sub
+
     ' The jobs the default printer has completed: the number of the last one, as CUPS keeps only the
     ' last 500 in its history.
     Private Shared Function Trabajos() As Integer
