@@ -383,9 +383,8 @@ Partial Public Class __Core
                         Sql &= " WHERE Formula IS NOT NULL AND FechaAnulacion IS NULL"
 
                         Sql &= " AND (ValidoHasta IS NULL OR ValidoHasta>" & sFechaSQL & ")"
-                        ' Unlike DimePrecioEur, a NULL ValidoDesde does not pass this comparison,
-                        ' so such rows are never recalculated.
-                        Sql &= " AND ValidoDesde<=" & sFechaSQL
+                        ' As in DimePrecioEur, a NULL ValidoDesde means valid from the start.
+                        Sql &= " AND (ValidoDesde IS NULL OR ValidoDesde<=" & sFechaSQL & ")"
 
                         If idTarifa <> Nothing Then Sql &= " AND IdTarifa=" & idTarifa.ToString
                         Sql &= " ORDER BY IdTarifa,IdPrecio"

@@ -61,4 +61,20 @@ Public Class PreciosSacrificioTests
         End Using
     End Sub
 
+    ' A formula price with no start date is valid from the start: recalculated after its parameter
+    ' changes, it is closed and its successor opens at the new value.
+    <Fact>
+    Public Sub UnPrecioSinFechaDeInicioSeRecalculaDeSuFormula()
+        Using b As New Base
+            b.Sql("DELETE FROM MV_TarifasPrecios")
+            b.Sql("DELETE FROM MV_TarifasParametros")
+            b.Sql("INSERT INTO MV_TarifasParametros (Parametro, Nombre, Valor) VALUES ('PBASE', 'Precio base', '4.20')")
+            b.Sql("INSERT INTO MV_TarifasPrecios (IdTarifa, PrecioEur, Formula, Formato) VALUES (7, 4, '#[PBASE]', '0.00')")
+            Dim n = 0
+            Assert.True(b.Core.Empresa.MatV.Tarifas.Precios.RecalcularPreciosConParametros(#2026-02-01#, 7, n, Nothing), String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal(1, n)
+            Assert.Equal("4:-2026-02-01,4.2:2026-02-01-", b.Valor("SELECT GROUP_CONCAT(PrecioEur || ':' || COALESCE(substr(ValidoDesde, 1, 10), '') || '-' || COALESCE(substr(ValidoHasta, 1, 10), ''), ',') FROM (SELECT * FROM MV_TarifasPrecios ORDER BY IdPrecio)"))
+        End Using
+    End Sub
+
 End Class
