@@ -463,15 +463,13 @@ Partial Public Class __Core
                     Dim delegacion As String
                     Dim t As DataTable = Nothing
 
-                    Sql = "SELECT Delegacion,Nombre_Delega as Nombre FROM TB_DELEGACIONES "
-                    Sql += "WHERE EMPRESA=" & _DB.SQL.PonComillas(_core.Sistema.Empresa.Codigo)
-                    Sql += " ORDER BY Delegacion"
+                    Sql = "EMPRESA=" & _DB.SQL.PonComillas(_core.Sistema.Empresa.Codigo)
 
                     Dim texto = ""
                     If casillaTexto IsNot Nothing Then texto = casillaTexto.Text
                     ' Lists every branch of the current company, annulled ones included.
                     If WinPantallaSeleccionar(casillaTexto, "{Codigo},{Nombre}", "",
-                                         multiseleccion, texto, "{CampoCodigo}", False, t, "") = DialogResult.OK Then
+                                         multiseleccion, Sql, "{CampoCodigo}", False, t, "") = DialogResult.OK Then
                         ' Only the first selected row is read, even when multiseleccion is
                         ' True.
                         delegacion = t.Rows(0)(1).ToString

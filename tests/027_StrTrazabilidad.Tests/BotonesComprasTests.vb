@@ -84,6 +84,35 @@ Public Class BotonesComprasTests
         End Using
     End Sub
 
+    ' Lugar de entrega offers only the delegations of the company in use, not those of another
+    ' company kept in the same database.
+    <Fact>
+    Public Sub Editor_ElLugarDeEntrega_OfreceSoloLasDelegacionesDeLaEmpresa()
+        Using b As New Base027
+            Dim cod = Documento(b)
+            b.Sql("DELETE FROM TB_DELEGACIONES WHERE Empresa='EMP0'")
+            b.Sql("INSERT INTO TB_DELEGACIONES (Empresa, Delegacion, Nombre_Delega) VALUES ('EMP0', '00', 'Otra empresa')")
+            Dim ofrecidas = "", elegida = ""
+            Try
+                Editar(b, cod,
+                    Sub(e)
+                        b.Dialogos.Acciones("FGridLista") = Sub(f)
+                                                                Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                                ofrecidas = String.Join(",", Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetDataRow(i)("Delegacion").ToString))
+                                                                v.FocusedRowHandle = 0
+                                                                v.SelectRow(0)
+                                                                Base027.Llamar(f, "PulsarAceptar")
+                                                            End Sub
+                        Base027.Clic(Base027.Ctl(e, "BDelEntrega"))
+                        elegida = Ctrl(e, "TDelEntrega").Text
+                    End Sub)
+                Assert.Equal("01|01", ofrecidas & "|" & elegida)
+            Finally
+                b.Sql("DELETE FROM TB_DELEGACIONES WHERE Empresa='EMP0'")
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Editor_Incidencias_Refrescar_YCancelar()
         Using b As New Base027
