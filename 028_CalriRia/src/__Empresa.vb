@@ -383,9 +383,10 @@ Partial Public Class __Core
 
                             Dim origen As String
                             origen = ValorCampo_s(codPedido, "Origen", False)
-                            ' Only orders whose Origen is "MQ_V" have maquila lot marks to undo.
+                            ' Only orders whose Origen is "MQ_V" have maquila lot marks to undo. A
+                            ' No to its question, or a mark not undone, keeps the order.
                             If origen = "MQ_V" Then
-                                _core.Empresa.MatV.Partidas.QuitarMarcaPartidasMaquila(codPedido, False)
+                                If Not _core.Empresa.MatV.Partidas.QuitarMarcaPartidasMaquila(codPedido, False) Then Return False
                             End If
                             _core.Empresa.Almacen.PorSaldos.EliminarMovimientos(__Almacen.__PorSaldos.TiposMov.AV, codPedido)
 

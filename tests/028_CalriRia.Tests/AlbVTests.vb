@@ -136,6 +136,26 @@ Public Class AlbVTests
         End Using
     End Sub
 
+    ' A maquila order that settles lots: answering No to its delete keeps the order and its lots
+    ' marked as settled by it.
+    <Fact>
+    Public Sub UnPedidoDeMaquilaNoSeBorraSiSeContestaNo()
+        Using b As New Base
+            Datos(b)
+            Dim f = b.Mostrar(New FAlbVEditar(b.Core) With {._CodigoPedido = "", ._CodTercero = "C1", ._CodCentro = "", ._TipoTercero = "CLI", ._EsPedido = False, ._EsAlbaranDirecto = True})
+            Base.Llamar(f, "BLineas_Click", Base.Ctl(f, "BLineas"), EventArgs.Empty)
+            Dim cod = f._CodigoPedido
+            f.Dispose()
+            Dim tabla = b.Core.Empresa.Docs.TablaAlbVCab
+            b.Sql("UPDATE " & tabla & " SET Origen='MQ_V' WHERE COD_PEDIDO='" & cod & "'")
+            b.Sql("DELETE FROM MV_Partidas WHERE FraVMatanza='" & cod & "'")
+            b.Sql("INSERT INTO MV_Partidas (Empresa, FraVMatanza) VALUES ('EMP1', '" & cod & "')")
+            b.Dialogos.Respuesta = DialogResult.No
+            Assert.False(b.Core.Empresa.Docs.AlbV.BorrarWin(cod, False))
+            Assert.Equal("1|1", b.Valor("SELECT (SELECT COUNT(*) FROM " & tabla & " WHERE COD_PEDIDO='" & cod & "') || '|' || (SELECT COUNT(*) FROM MV_Partidas WHERE FraVMatanza='" & cod & "')"))
+        End Using
+    End Sub
+
     ' The jobs the default printer has completed: the number of the last one, as CUPS keeps only the
     ' last 500 in its history.
     Private Shared Function Trabajos() As Integer
