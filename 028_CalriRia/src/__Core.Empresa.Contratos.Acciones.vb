@@ -469,7 +469,7 @@ Partial Public Class __Core
                     If casillaTexto IsNot Nothing Then texto = casillaTexto.Text
                     ' Lists every branch of the current company, annulled ones included.
                     If WinPantallaSeleccionar(casillaTexto, "{Codigo},{Nombre}", "",
-                                         multiseleccion, Sql, "{CampoCodigo}", False, t, "") = DialogResult.OK Then
+                                         multiseleccion, Sql, "Delegacion", False, t, "") = DialogResult.OK Then
                         ' Only the first selected row is read, even when multiseleccion is
                         ' True.
                         delegacion = t.Rows(0)(1).ToString

@@ -159,6 +159,27 @@ Public Class EnlacesFacturasTests
         End Using
     End Sub
 
+    ' A double click on the branch box picks a branch from the list: the box gets its code and
+    ' keeps its invoices.
+    <Fact>
+    Public Sub LaDelegacionElegidaEnSuCasillaDejaSuCodigo()
+        Using b As New Base027
+            Dim fra = ""
+            Dim l = ListaFacturas(b, "CDLG", Nothing, fra)
+            Dim del = DirectCast(Base027.Ctl(l, "TDelegacion"), TextBox)
+            b.Dialogos.Acciones("FGridLista") = Sub(f)
+                                                    Dim v = DirectCast(Base027.Ctl(f, "_StrGrid"), DorraLor.XtraGridManager).GridV
+                                                    v.FocusedRowHandle = 0
+                                                    v.SelectRow(0)
+                                                    Base027.Llamar(f, "PulsarAceptar")
+                                                End Sub
+            Base027.Llamar(l, "TDelegacion_DoubleClick", del, EventArgs.Empty)
+            Base027.Llamar(l, "TDelegacion_Leave", del, EventArgs.Empty)
+            Assert.Equal(b.Valor("SELECT DELEGACION FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"), del.Text)
+            Assert.Equal(1, DirectCast(Base027.Ctl(l, "GridView1"), GridView).RowCount)
+        End Using
+    End Sub
+
     ' The boxes of the Filtros frame keep the invoices whose column holds the value typed: the
     ' payment method, and the number from/to ("from" alone is also the "to").
     <Fact>
