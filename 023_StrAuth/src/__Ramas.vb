@@ -215,7 +215,7 @@ Public Class __Ramas
 
       ' Top-level rows past the current count are removed, e.g. a method that went from 4 to 2
       ' parameters loses Orden 3 and 4. Child rows are left alone.
-      Dim Condicion_ = "IdRama=" & Id & " AND IdPadre IS NULL AND Orden > " & c_
+      Dim Condicion_ = "IdRama=" & Id & " AND (IdPadre IS NULL OR IdPadre = 0) AND Orden > " & c_
       Me._Auth.ParametrosRama.Borrar_C(Condicion_)
 
 

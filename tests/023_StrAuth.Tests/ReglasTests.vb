@@ -161,6 +161,22 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub ParametrosDeUnaRama_QuitanLosQueElMetodoYaNoTiene()
+        Using b As New Base
+            Dim a = b.Auth
+            Dim idR = b.IdRama("Usuarios")
+            Dim idF = CInt(a.Formularios.Nuevo({"IdAplicacion", "Nombre", "Assembly", "Clase", "Metodo"}, {1, "Metodos", "StrAuth.exe", "StrAuth.__Auth", "DameMetodos"}))
+            a.Ramas.Actualizar(idR, {"IdFormulario"}, {idF})
+            ' The branch kept three parameters, stored without a parent as 0; the method now takes two.
+            For orden = 1 To 3
+                a.ParametrosRama.Nuevo({"IdRama", "IdPadre", "Tipo", "Orden"}, {idR, 0, "System.String", orden})
+            Next
+            a.Ramas.TratamientoParametros(idR)
+            Assert.Equal("1,2", b.Valor("SELECT group_concat(Orden, ',') FROM (SELECT Orden FROM S_ParametrosRama WHERE IdRama = " & idR & " ORDER BY Orden)"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ParametrosHijosDeUnaRama_VanASusParametrosDeRama()
         Using b As New Base
             Dim a = b.Auth
