@@ -290,10 +290,11 @@ Partial Public Class __Jornadas
 
                                 ' This remembers the workday so that it is closed when the key
                                 ' changes or after the loop. ErrorJornada restarts here because
-                                ' errors are tracked per day.
+                                ' errors are tracked per day; codes the day still holds, such as
+                                ' Incidencias, keep it Pendiente.
                                 FechaJornada = Fecha
                                 IdJornadaActualizar = IdJornada
-                                ErrorJornada = False
+                                ErrorJornada = ListaErrores.Count > 0
                                 TipoMotivoJornada = FechaTipoMotivo
 
                                 ' More than 10 worked hours is always logged as a Pendiente error,

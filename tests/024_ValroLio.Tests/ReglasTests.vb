@@ -200,6 +200,24 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub UnaJornadaConUnaBajaPendienteSigueAsiAlCompletarSusMarcajes()
+        Using b As New Base
+            Dim d = b.Lunes
+            TrabajosTests.DiaConUnMarcajeDeMenos(b, d)
+            b.Db.NuevoRegistro("RH_TiposIncidencia", {"TipoIncidencia", "Descripcion", "Absentismo"}, {"IT", "Incapacidad temporal", 1})
+            b.Db.NuevoRegistro("RH_Incidencias", {"Empleado", "Descripcion", "TipoIncidencia", "FechaInicio", "FechaFin"}, {"E001", "Baja", "IT", d, d})
+            Assert.True(b.Fichajes.Jornadas.Procesar_Incidencias(d, d))
+            ' The missing clock-out arrives; the absence with clock-ins is still to be settled.
+            b.Marcaje("E001", d, "16:05", "S")
+            b.Fichajes.Marcajes.ImportarAdv(d, d)
+            Assert.True(b.Fichajes.Jornadas.Procesar_MarcajesConAcceso(d, d))
+            Dim j = b.Jornada("E001", d)
+            Assert.Equal("Pendiente|Incidencias", String.Join("|", j("Estado"), j("Errores")))
+            Assert.Equal("Pendiente", b.Valor("SELECT Estado FROM RH_ERRORES WHERE ErrorCod = 'Incidencias'"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ElFiltroDeUnaEstructuraNoTomaLaHermanaDeCodigoMasLargo()
         Using b As New Base
             b.Db.NuevoRegistro("RH_Estructuras", {"Estructura", "Nombre", "Orden"}, {"PROD", "Producción", 1})
