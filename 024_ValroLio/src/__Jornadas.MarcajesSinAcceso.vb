@@ -108,10 +108,10 @@ Partial Public Class __Jornadas
                         drEmp = Nothing
 
                         ' Closes the previous day before the next one starts. It writes the day's
-                        ' reason and error list, then sets Pendiente if this run raised an error
-                        ' or excess hours, and Definitivo otherwise. ErroresJornada is never
-                        ' Nothing here, because idJornadaPrev is only set after a list has been
-                        ' created.
+                        ' reason and error list, then sets Pendiente if the day still holds an
+                        ' error code or this run raised an error or excess hours, and Definitivo
+                        ' otherwise. ErroresJornada is never Nothing here, because idJornadaPrev
+                        ' is only set after a list has been created.
                         If idJornadaPrev <> -1 Then
                             Actualizar(idJornadaPrev, {"TipoMotivo", "Errores"}, {TipoMotivoJornada, ErroresJornada.ToString()})
 
@@ -334,10 +334,9 @@ Partial Public Class __Jornadas
                                 Actualizar(idJornadaUltimoActualizado, Campos, Valores)
                                 FechaPrevJornada = Fecha
                                 idJornadaPrev = idJornadaUltimoActualizado
-                                ' Only errors raised in this run decide Pendiente. Codes already
-                                ' in the stored error list do not by themselves keep the day
-                                ' Pendiente.
-                                bActualizarEstadoJornada = False
+                                ' Codes the day still holds, such as Incidencias, keep it
+                                ' Pendiente, as do errors raised in this run.
+                                bActualizarEstadoJornada = ErroresJornada.Count > 0
                                 TipoMotivoJornada = TipoMotivo
                                 If JornadaHoras > 10 Then
                                     Campos = {"IdJornada", "FechaJornada", "ErrorCod", "ErrorMsg", "Estado"}

@@ -139,6 +139,25 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub UnaBajaConMarcajesSigueTeniendoErrorAlCompletarLosMarcajes()
+        Using b As New Base
+            b.Empleado("E003")
+            Dim d = b.Lunes
+            b.Marcaje("E003", d, "08:00", "E") : b.Marcaje("E003", d, "12:00", "S") : b.Marcaje("E003", d, "16:30", "S")
+            Assert.Equal("Pendiente", Dia(b, "E003", d)("Estado"))
+            b.Db.NuevoRegistro("RH_TiposIncidencia", {"TipoIncidencia", "Descripcion", "Absentismo"}, {"IT", "Incapacidad temporal", 1})
+            b.Db.NuevoRegistro("RH_Incidencias", {"Empleado", "Descripcion", "TipoIncidencia", "FechaInicio", "FechaFin"}, {"E003", "Baja", "IT", d, d})
+            Assert.True(b.Fichajes.Jornadas.Procesar_Incidencias(d, d))
+            ' The missing clock-in arrives; the absence with clock-ins is still to be settled.
+            b.Marcaje("E003", d, "12:30", "E")
+            b.Fichajes.Marcajes.ImportarAdv(d, d)
+            b.Fichajes.Jornadas.Procesar_MarcajesSinAcceso(d, d)
+            Dim j = b.Jornada("E003", d)
+            Assert.Equal("Pendiente|Incidencias", String.Join("|", j("Estado"), j("Errores")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub VacacionesYBolsaDeHoras()
         Using b As New Base
             b.Empleado("E002")
