@@ -28,13 +28,11 @@ Public Class FrmProceso
 
     Private Sub BArchivo_Click(sender As Object, e As EventArgs) Handles BArchivo.Click
         Try
-            Dim archivos As String = SW.Util.FormAbrirArchivo("Seleccionar archivos", "", "*.pdf|*.pdf", True)
-            If archivos <> "" Then
-                ' A multiple selection comes back as one comma-separated string. An empty string
-                ' means the picker was cancelled.
-                Dim aa As String() = archivos.Split(","c)
-
-                For Each archivo As String In aa
+            Dim dialogo As New OpenFileDialog With {.Title = "Seleccionar archivos", .Filter = "*.pdf|*.pdf", .Multiselect = True}
+            If dialogo.ShowDialog() = DialogResult.OK Then
+                ' Each selected path is taken whole, so a comma in a folder or file name stays in
+                ' it. Cancelling the picker shows "Cancelado".
+                For Each archivo As String In dialogo.FileNames
                     _te.Documentos.NuevoDocumento(archivo)
                 Next
 

@@ -89,6 +89,31 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub CargarDesdeLaPantallaUnDocumentoConComaEnSuNombre()
+        Dim ruta = B.Factura("Factura 1,2.pdf", "F-1")
+        Dim f = B.Te.WinPantallaTextExtractor(False)
+        ' The file picker answered as the user picks the file and opens it; any message closed.
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   Dim d = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
+                                   If d Is Nothing Then Return
+                                   If d.GetType.Name <> "DialogForm" Then d.Close() : Return
+                                   Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                   Dim fd = d.GetType.GetField("owner", bf).GetValue(d)
+                                   DirectCast(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(fd), ComboBox).Text = ruta
+                                   DirectCast(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(fd), Button).PerformClick()
+                               End Sub
+            t.Start()
+            Try
+                DirectCast(Controles(f).First(Function(c) c.Name = "BArchivo"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+            Finally
+                f.Close()
+            End Try
+        End Using
+        Assert.Equal(ruta, B.Te.Db.DimeValorCampo("SELECT Ruta FROM ZX_Documentos"))
+    End Sub
+
+    <Fact>
     Public Sub AsignarPlantillaPorSusReglas()
         B.PlantillaFacturas()
         Dim fra = B.Te.Documentos.NuevoDocumento(B.Factura("f.pdf", "F-1"))
