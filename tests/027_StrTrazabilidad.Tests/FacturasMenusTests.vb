@@ -62,6 +62,20 @@ Public Class FacturasMenusTests
         End Using
     End Sub
 
+    ' The duplicate keeps the text of the original as it is: a postal code 03001 stays 03001.
+    <Fact>
+    Public Sub Duplicar_CodigoPostalConCeroDelante_SeCopiaIgual()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = ListaFacturas(b, "CDCP", albs, fra)
+            b.Sql("UPDATE TB_CABFACT SET COD_POSTAL='03001' WHERE COD_FACTURA='" & fra & "'")
+            Vista(l).FocusedRowHandle = 0
+            Base027.Clic(Base027.Ctl(l, "MenuActualDuplicar"))
+            Assert.Equal(2, Vista(l).RowCount)
+            Assert.Equal("03001", b.Valor("SELECT COD_POSTAL FROM TB_CABFACT WHERE COD_TERCERO='CDCP' AND COD_FACTURA<>'" & fra & "'"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RegistrarCobro_DesdeLaLista_DejaLaFacturaSinPendiente()
         Using b As New Base027

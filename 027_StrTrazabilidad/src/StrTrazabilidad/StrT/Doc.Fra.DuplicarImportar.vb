@@ -70,11 +70,7 @@ Partial Public Class Doc
                         Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, AN_Int.ToString, False)
                     ElseIf TipoDB = SL.Datos.TiposBasicos.String Then
                         Dim TextoCampo As String = dr(Campo).ToString
-                        If IsNumeric(TextoCampo) = True Then
-                            Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Numero(CDbl(TextoCampo)), False)
-                        Else
-                            Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, TextoCampo, True)
-                        End If
+                        Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, TextoCampo, True)
                     ElseIf TipoDB = SL.Datos.TiposBasicos.Date Then
                         If IsDate(dr(Campo)) Then
                             Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Fecha(CDate(dr(Campo)), True), False)
@@ -125,11 +121,7 @@ Partial Public Class Doc
                                 Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, AN_Int.ToString, False)
                             ElseIf TipoDB = SL.Datos.TiposBasicos.String Then
                                 Dim TextoCampo As String = Filas(Campo).ToString
-                                If IsNumeric(TextoCampo) = True Then
-                                    Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Numero(CDbl(TextoCampo)), False)
-                                Else
-                                    Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, TextoCampo, True)
-                                End If
+                                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, TextoCampo, True)
                             ElseIf TipoDB = SL.Datos.TiposBasicos.Date Then
                                 If IsDate(Filas(Campo)) Then
                                     Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Fecha(CDate(Filas(Campo)), True), False)
