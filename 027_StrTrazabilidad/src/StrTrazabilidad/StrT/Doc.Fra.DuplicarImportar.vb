@@ -63,11 +63,8 @@ Partial Public Class Doc
                     Dim Requerido As Boolean = False
                     _Sesion.Db.Info.DimeDataType(TablaCab, Campo, TipoDB, LongitudCampo, Nothing, Desc, DecimalesCampo, AN_Int, NotNulo, PrimKey, AutoInc, Requerido)
                     If TipoDB = SL.Datos.TiposBasicos.Long Then
-                        ' Negative Long values are written as their absolute value, e.g. -3 is
-                        ' copied as 3. CInt on a null value throws, which ends in the catch with
-                        ' "".
-                        AN_Int = Math.Abs(CInt(dr(Campo)))
-                        Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, AN_Int.ToString, False)
+                        ' The value is copied as it is, sign included; a null stays NULL.
+                        Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Numero(dr(Campo)), False)
                     ElseIf TipoDB = SL.Datos.TiposBasicos.String Then
                         Dim TextoCampo As String = dr(Campo).ToString
                         Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, TextoCampo, True)
@@ -115,10 +112,7 @@ Partial Public Class Doc
                             Dim Requerido As Boolean = False
                             _Sesion.Db.Info.DimeDataType(TablaLin, Campo, TipoDB, LongitudCampo, Nothing, Desc, DecimalesCampo, AN_Int, NotNulo, PrimKey, AutoInc, Requerido)
                             If TipoDB = SL.Datos.TiposBasicos.Long Then
-                                ' The same absolute-value rule applies to each line. A throw here
-                                ' leaves the header and any earlier lines already written.
-                                AN_Int = Math.Abs(CInt(Filas(Campo)))
-                                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, AN_Int.ToString, False)
+                                Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Numero(Filas(Campo)), False)
                             ElseIf TipoDB = SL.Datos.TiposBasicos.String Then
                                 Dim TextoCampo As String = Filas(Campo).ToString
                                 Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, TextoCampo, True)
