@@ -76,6 +76,26 @@ Public Class FacturasMenusTests
         End Using
     End Sub
 
+    ' Duplicated on a Spanish workstation (decimal comma), the copy keeps the exchange rate to
+    ' pesetas 166.386 and so the pesetas of the original.
+    <Fact>
+    Public Sub Duplicar_EnEspañol_ConservaLosDecimales()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = ListaFacturas(b, "CDES", albs, fra)
+            Vista(l).FocusedRowHandle = 0
+            Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+            Try
+                Base027.Clic(Base027.Ctl(l, "MenuActualDuplicar"))
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = cultura
+            End Try
+            Assert.Equal(2, Vista(l).RowCount)
+            Assert.Equal("166.386|832", b.Valor("SELECT CAST(CAMBIO_PTS AS VARCHAR)+'|'+CAST(BASE_PTS AS VARCHAR) FROM TB_CABFACT WHERE COD_TERCERO='CDES' AND COD_FACTURA<>'" & fra & "'"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RegistrarCobro_DesdeLaLista_DejaLaFacturaSinPendiente()
         Using b As New Base027

@@ -62,7 +62,7 @@ Partial Public Class Doc
                     Dim AutoInc As Boolean = False
                     Dim Requerido As Boolean = False
                     _Sesion.Db.Info.DimeDataType(TablaCab, Campo, TipoDB, LongitudCampo, Nothing, Desc, DecimalesCampo, AN_Int, NotNulo, PrimKey, AutoInc, Requerido)
-                    If TipoDB = SL.Datos.TiposBasicos.Long Then
+                    If TipoDB = SL.Datos.TiposBasicos.Long OrElse TipoDB = SL.Datos.TiposBasicos.Numerico Then
                         ' The value is copied as it is, sign included; a null stays NULL.
                         Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Numero(dr(Campo)), False)
                     ElseIf TipoDB = SL.Datos.TiposBasicos.String Then
@@ -111,7 +111,7 @@ Partial Public Class Doc
                             Dim AutoInc As Boolean = False
                             Dim Requerido As Boolean = False
                             _Sesion.Db.Info.DimeDataType(TablaLin, Campo, TipoDB, LongitudCampo, Nothing, Desc, DecimalesCampo, AN_Int, NotNulo, PrimKey, AutoInc, Requerido)
-                            If TipoDB = SL.Datos.TiposBasicos.Long Then
+                            If TipoDB = SL.Datos.TiposBasicos.Long OrElse TipoDB = SL.Datos.TiposBasicos.Numerico Then
                                 Sql = _Sesion.Db.SQL.ColocarCampoINSERT(Sql, Campo, _Sesion.Db.SQL.A_Numero(Filas(Campo)), False)
                             ElseIf TipoDB = SL.Datos.TiposBasicos.String Then
                                 Dim TextoCampo As String = Filas(Campo).ToString
