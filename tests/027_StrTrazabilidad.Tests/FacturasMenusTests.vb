@@ -138,6 +138,24 @@ Public Class FacturasMenusTests
         End Using
     End Sub
 
+    ' A deposit invoice that is not the last cannot be deleted: it stays, and so does the
+    ' settlement mark of the slaughter lot it settled.
+    <Fact>
+    Public Sub BorrarSeleccion_FacturaQueNoSeBorra_LaPartidaSigueLiquidada()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = ListaFacturas(b, "CPAR", albs, fra)
+            b.Sql("UPDATE TB_CABFACT SET ORIGEN='D', FACTURADO_HASTA=NULL WHERE COD_FACTURA='" & fra & "'")
+            b.Sql("DELETE FROM MV_Partidas WHERE CodTercero='CPAR'")
+            b.Sql("INSERT INTO MV_Partidas (CodTercero, TipoLiquidacion, FraVMatanza) VALUES ('CPAR', 'KG', '" & fra & "')")
+            b.Dialogos.Respuesta = DialogResult.Yes
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "SeleccionBorrarMenuItem"))
+            Assert.Equal(1, Vista(l).RowCount)
+            Assert.Equal("KG|" & fra, b.Valor("SELECT TipoLiquidacion+'|'+FraVMatanza FROM MV_Partidas WHERE CodTercero='CPAR'"))
+        End Using
+    End Sub
+
     ' The invoice's own screen: F7 imports the customer's other closed note, the foot shows the
     ' VAT summary of both, the line details and the header editor open, and Quitar albarán takes the note out again.
     <Fact>

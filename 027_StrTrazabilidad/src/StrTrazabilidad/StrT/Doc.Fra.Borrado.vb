@@ -89,16 +89,16 @@ Namespace StrTrazabilidad.StrT
 							FacturadoHasta = DatosFactura(6).ToString
 						End If
 
+						' TransaccionPropia is set only after the transaction begins, so the
+						' handler never rolls back a transaction this method did not open.
+						_Sesion.Db.Transaccion("B")
+						TransaccionPropia = True
+
 						If EsCompra Then
 							_ST.Core.Empresa.MatV.Partidas.QuitarMarcaPartidasCompra(CodFactura, EsCompra)
 						Else
 							_ST.Core.Empresa.MatV.Partidas.QuitarMarcaPartidasMaquila(CodFactura, EsCompra)
 						End If
-
-						' TransaccionPropia is set only after the transaction begins, so the
-						' handler never rolls back a transaction this method did not open.
-						_Sesion.Db.Transaccion("B")
-						TransaccionPropia = True
 
 						'Desreferenciar albarán a factura
 						If BorrarRefAlbaranes(EsCompra, CodFactura, Origen, FacturadoHasta) Then
