@@ -156,6 +156,31 @@ Public Class FacturasMenusTests
         End Using
     End Sub
 
+    ' The invoice settles a slaughter lot: answering No to deleting that settlement keeps the
+    ' invoice and the lot's mark.
+    <Fact>
+    Public Sub BorrarSeleccion_LiquidacionDePartidaNoConfirmada_NoSeBorra()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            Dim l = ListaFacturas(b, "CPNO", albs, fra)
+            b.Sql("DELETE FROM MV_Partidas WHERE CodTercero='CPNO'")
+            b.Sql("INSERT INTO MV_Partidas (CodTercero, TipoLiquidacion, FraVMatanza) VALUES ('CPNO', 'KG', '" & fra & "')")
+            ' Yes to deleting the selection, No to deleting the lot's settlement.
+            b.Dialogos.Acciones("MessageBoxForm") = Sub(m)
+                                                        b.Dialogos.Acciones("MessageBoxForm") = Sub(p)
+                                                                                                    p.DialogResult = DialogResult.No
+                                                                                                    p.Close()
+                                                                                                End Sub
+                                                        m.DialogResult = DialogResult.Yes
+                                                        m.Close()
+                                                    End Sub
+            Todas(l)
+            Base027.Clic(Base027.Ctl(l, "SeleccionBorrarMenuItem"))
+            Assert.Equal(1, Vista(l).RowCount)
+            Assert.Equal("KG|" & fra, b.Valor("SELECT TipoLiquidacion+'|'+FraVMatanza FROM MV_Partidas WHERE CodTercero='CPNO'"))
+        End Using
+    End Sub
+
     ' The invoice's own screen: F7 imports the customer's other closed note, the foot shows the
     ' VAT summary of both, the line details and the header editor open, and Quitar albarán takes the note out again.
     <Fact>

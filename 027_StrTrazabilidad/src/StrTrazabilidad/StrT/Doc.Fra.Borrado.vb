@@ -94,10 +94,16 @@ Namespace StrTrazabilidad.StrT
 						_Sesion.Db.Transaccion("B")
 						TransaccionPropia = True
 
+						Dim PartidasOk As Boolean
 						If EsCompra Then
-							_ST.Core.Empresa.MatV.Partidas.QuitarMarcaPartidasCompra(CodFactura, EsCompra)
+							PartidasOk = _ST.Core.Empresa.MatV.Partidas.QuitarMarcaPartidasCompra(CodFactura, EsCompra)
 						Else
-							_ST.Core.Empresa.MatV.Partidas.QuitarMarcaPartidasMaquila(CodFactura, EsCompra)
+							PartidasOk = _ST.Core.Empresa.MatV.Partidas.QuitarMarcaPartidasMaquila(CodFactura, EsCompra)
+						End If
+						' Refusing to delete a lot settlement, or a lot left marked, stops the deletion.
+						If Not PartidasOk Then
+							_Sesion.Db.Transaccion("R")
+							Exit Function
 						End If
 
 						'Desreferenciar albarán a factura
