@@ -181,6 +181,33 @@ Public Class FacturasMenusTests
         End Using
     End Sub
 
+    ' An invoice moved to a company whose database cannot take its lines (it has no lines
+    ' table) is not moved: it stays here with its lines, and nothing of it is there.
+    <Fact>
+    Public Sub MoverAOtraEmpresa_SinTablaDeLineas_NoSeMueve()
+        Using b As New Base027
+            Dim albs() As String = Nothing, fra = ""
+            ListaFacturas(b, "CMOV", albs, fra)
+            b.Empresa2()
+            Dim e2 As New SW.__DB(SL.__DB.TiposConexion.SqlServer, "server=(local);database=Empresa2", "Empresa2")
+            e2.EjecutarSql("DROP TABLE TB_LINFACT", False)
+            ' The error is shown as the program shows it, not thrown.
+            SW.Util.lanzarExcepcion = False
+            Dim movida As Boolean
+            Try
+                movida = StrTrazabilidad.StrT.Doc.Fra.Mover(b.ST.Core.dbE, e2, fra, False, True)
+            Finally
+                SW.Util.lanzarExcepcion = True
+            End Try
+            Dim enEmp2 = SL.__DB.__A_Texto(e2.DimeValorCampo("SELECT COUNT(*) FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "'"))
+            e2.Conexion.Close()
+            b.Empresa2(False)
+            Assert.False(movida)
+            Assert.Equal("0", enEmp2)
+            Assert.Equal("1|2", b.Valor("SELECT CAST((SELECT COUNT(*) FROM TB_CABFACT WHERE COD_FACTURA='" & fra & "') AS VARCHAR)+'|'+CAST((SELECT COUNT(*) FROM TB_LINFACT WHERE COD_FACTURA='" & fra & "') AS VARCHAR)"))
+        End Using
+    End Sub
+
     ' The invoice's own screen: F7 imports the customer's other closed note, the foot shows the
     ' VAT summary of both, the line details and the header editor open, and Quitar albarán takes the note out again.
     <Fact>

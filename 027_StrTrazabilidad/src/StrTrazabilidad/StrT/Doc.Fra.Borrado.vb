@@ -368,15 +368,16 @@ error1:
 					AccesoBaseDestino.Transaccion("B")
 
 					' The header is exported without deleting it from the source. It is deleted
-					' last, so its delete count decides both commits. The source transaction
-					' begins only after the header reaches the destination.
+					' last, so the child exports and its delete count decide both commits. The
+					' source transaction begins only after the header reaches the destination.
 					If StrBaseOrigen.ExportarRegistros(AccesoBaseDestino, TablaCab, Where, TablaCab, False, False, 0, True) Then
 						StrBaseOrigen.Transaccion("B")
-						' The results of the child exports are not checked.
-						StrBaseOrigen.ExportarRegistros(AccesoBaseDestino, TablaLin, Where, TablaLin, BorrarOrigen, False, 0, True)
-						StrBaseOrigen.ExportarRegistros(AccesoBaseDestino, TablaRes, Where, TablaRes, BorrarOrigen, False, 0, True)
-						StrBaseOrigen.ExportarRegistros(AccesoBaseDestino, TablaDet, Where, TablaDet, BorrarOrigen, False, 0, True)
-						If BorrarOrigen Then
+						If Not (StrBaseOrigen.ExportarRegistros(AccesoBaseDestino, TablaLin, Where, TablaLin, BorrarOrigen, False, 0, True) AndAlso
+								StrBaseOrigen.ExportarRegistros(AccesoBaseDestino, TablaRes, Where, TablaRes, BorrarOrigen, False, 0, True) AndAlso
+								StrBaseOrigen.ExportarRegistros(AccesoBaseDestino, TablaDet, Where, TablaDet, BorrarOrigen, False, 0, True)) Then
+							StrBaseOrigen.Transaccion("R")
+							AccesoBaseDestino.Transaccion("R")
+						ElseIf BorrarOrigen Then
 							If StrBaseOrigen.EjecutarSql("DELETE FROM " & TablaCab & " WHERE " & Where, False) <> 0 Then
 								StrBaseOrigen.Transaccion("C")
 								AccesoBaseDestino.Transaccion("C")
