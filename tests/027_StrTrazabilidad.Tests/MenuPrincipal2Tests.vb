@@ -179,4 +179,33 @@ Public Class MenuPrincipal2Tests
         End Using
     End Sub
 
+    ' Opciones › Importar XML de documentos, a file whose name holds a comma picked: that file is
+    ' read whole; its header's CIFs are not the company's, so it is listed as failed for them.
+    <Fact>
+    Public Sub ImportarXmlDeDocumentos_ArchivoConComaEnSuNombre()
+        Using b As New Base027
+            Dim dir = IO.Path.Combine(IO.Path.GetTempPath, "XmlDocs-" & Guid.NewGuid.ToString("N"))
+            IO.Directory.CreateDirectory(dir)
+            Dim archivo = IO.Path.Combine(dir, "Albaranes 1,2.xml")
+            IO.File.WriteAllText(archivo, "<Docs><Cab><Id>W116</Id><DocTipo>ALB</DocTipo><OrigenCif>B00000001</OrigenCif><DestinoCif>B00000002</DestinoCif></Cab></Docs>")
+            b.Dialogos.Acciones("DialogForm") = Sub(d)
+                                                    Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                                    Dim fd = d.GetType.GetField("owner", bf).GetValue(d)
+                                                    DirectCast(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(fd), ComboBox).Text = archivo
+                                                    DirectCast(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(fd), Button).PerformClick()
+                                                End Sub
+            Dim lista = ""
+            b.Dialogos.Acciones("FListaMensajes") = Sub(w)
+                                                        lista = DirectCast(w, SW.FListaMensajes).TextoLineas()
+                                                        w.Close()
+                                                    End Sub
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "ImportarXMLDeDocumentosMenuItem"))
+            Base027.Pausa()
+            Assert.Contains("CIF incorrecto: ORIGEN: B00000001", lista)
+            Assert.Contains("1 archivos con fallos", lista)
+            IO.Directory.Delete(dir, True)
+        End Using
+    End Sub
+
 End Class

@@ -170,12 +170,12 @@ Partial Public Class FMain
 
     Private Sub ImportarXMLDeDocumentosMenuItem_Click(sender As Object, e As EventArgs) Handles ImportarXMLDeDocumentosMenuItem.Click
         Try
-            Dim rut As String = Util.FormAbrirArchivo("Abrir archivo", "", "", True)
-            If rut <> "" Then
+            Dim dialogo As New OpenFileDialog With {.Title = "Abrir archivo", .Multiselect = True}
+            If dialogo.ShowDialog() = DialogResult.OK Then
                 Dim fl As New FListaMensajes
-                ' The picker result is treated as a comma-separated list of paths, and each piece
-                ' is imported on its own, so one bad file does not stop the rest.
-                Dim as_rut() As String = rut.Split(","c)
+                ' Each selected path is taken whole, so a comma in a folder or file name stays in
+                ' it, and each file is imported on its own, so one bad file does not stop the rest.
+                Dim as_rut() As String = dialogo.FileNames
                 ' Both counters start at zero. For example, three files with one failure end with
                 ' "2 archivos procesados correctamente" and "1 archivos con fallos ****".
                 Dim b_ok As Integer
@@ -205,7 +205,7 @@ Partial Public Class FMain
                 fl.ShowDialog()
 
             Else
-                ' An empty result means the file picker was cancelled.
+                ' The file picker was cancelled.
                 Util.DarMensaje("Cancelado")
             End If
 
