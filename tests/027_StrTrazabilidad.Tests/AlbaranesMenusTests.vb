@@ -175,6 +175,42 @@ Public Class AlbaranesMenusTests
         End Using
     End Sub
 
+    ' Importar › Pedidos SAP, a file whose name holds a comma picked: its order for client SW116,
+    ' out and delivered today, is imported and the file renamed as imported.
+    <Fact>
+    Public Sub Ventas_ImportarPedidosSap_ArchivoConComaEnSuNombre()
+        Using b As New Base027
+            b.Sql("DELETE FROM TB_TERCEROS WHERE COD_TERCERO='SW116'")
+            b.Sql("INSERT INTO TB_TERCEROS (COD_TERCERO, NOMBRE, SITUACION) VALUES ('SW116', 'Cliente SAP', 'A')")
+            Dim dir = IO.Path.Combine(IO.Path.GetTempPath, "PedidosSap-" & Guid.NewGuid.ToString("N"))
+            IO.Directory.CreateDirectory(dir)
+            Dim archivo = IO.Path.Combine(dir, "Pedidos 1,2.txt")
+            Dim hoy = Format(Today, "yyyyMMdd")
+            IO.File.WriteAllText(archivo, ("EDI_DC40".PadRight(39) & "DESADV01").PadRight(378) & hoy.PadRight(126) & hoy & vbCrLf &
+                                          ("E2EDKA2001".PadRight(63) & "WE W116").PadRight(512) & vbCrLf)
+            b.Dialogos.Acciones("DialogForm") = Sub(d)
+                                                    Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                                    Dim fd = d.GetType.GetField("owner", bf).GetValue(d)
+                                                    DirectCast(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(fd), ComboBox).Text = archivo
+                                                    DirectCast(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(fd), Button).PerformClick()
+                                                End Sub
+            Dim lista = ""
+            b.Dialogos.Acciones("FListaMensajes") = Sub(w)
+                                                        lista = DirectCast(w, SW.FListaMensajes).TextoLineas()
+                                                        w.Close()
+                                                    End Sub
+            Dim m = b.Mostrar(New LorvaRa.FMain)
+            Base027.Clic(Base027.Ctl(m, "VentasListaDePedidosMenuItem"))
+            Base027.Clic(Base027.Ctl(Base027.Abierto("FAlbVLista"), "ImportarPedidosSAPMenuItem"))
+            Base027.Pausa()
+            Assert.True(lista.Contains("Archivo importado: " & archivo), lista & " / " & String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Contains("1 pedidos importados", lista)
+            Assert.False(IO.File.Exists(archivo))
+            IO.Directory.Delete(dir, True)
+            b.Sql("DELETE FROM " & b.ST.Core.Empresa.Docs.TablaAlbVCab & " WHERE COD_TERCERO='SW116'")
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Pesaje_SeleccionarDatosDeOrigen_MuestraLaTrazabilidad()
         Using b As New Base027

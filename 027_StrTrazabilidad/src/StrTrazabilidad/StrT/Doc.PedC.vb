@@ -501,11 +501,10 @@ Partial Public Class Doc
             Try
                 Dim LV As New SW.FListaMensajes
                 Dim NPed As Integer = 0
-                Dim Archivos As String = FormAbrirArchivo("Archivos a importar", "*.*", "*.*|*.*", True)
-                If Archivos <> "" Then
+                Dim dialogo As New OpenFileDialog With {.Title = "Archivos a importar", .FileName = "*.*", .Filter = "*.*|*.*", .Multiselect = True}
+                If dialogo.ShowDialog() = DialogResult.OK Then
                     'Lectura del archivo
-                    Do While Archivos <> ""
-                        Dim Archivo As String = VCad(Archivos, ",")
+                    For Each Archivo As String In dialogo.FileNames
                         Dim NReg As Integer
                         If ImportarArchivoSAP(Archivo, LV, NReg) Then
                             LV.NuevaLinea("Archivo importado: " & Archivo)
@@ -517,7 +516,7 @@ Partial Public Class Doc
                         Else
                             LV.NuevaLinea("Error importando: " & Archivo)
                         End If
-                    Loop
+                    Next
                 End If
                 LV.NuevaLinea("")
                 LV.NuevaLinea(NPed & " pedidos importados")
