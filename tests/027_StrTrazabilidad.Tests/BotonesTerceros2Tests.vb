@@ -4,8 +4,8 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' The buttons of the third party's card (FTercero) and its centre's card (FTercerosCentro), the
 ''' third parties' list (FTercerosLista) and the purchase list (FAlbCLista):
 ''' the zone, Nielsen zone, sector and market pickers, the accounts' Info, the a3ERP
-''' risk, the centre's second cost centre, the classification of the third party types and the
-''' purchase list's lines tab.
+''' risk, the centre's second cost centre, the classification of the third party types, the
+''' purchase list's lines tab and the third party search's Aceptar.
 ''' </summary>
 Public Class BotonesTerceros2Tests
 
@@ -111,6 +111,22 @@ Public Class BotonesTerceros2Tests
             Dim f = b.Mostrar(New StrTrazabilidad.FTercerosLista)
             Dim r = Filas(b, f.ClasificacionTiposTercerosMenuItem)
             Assert.True(r IsNot Nothing AndAlso r.StartsWith("Clasificación de tipos de terceros:") AndAlso r.IndexOf("W4P") < r.IndexOf("W4C"), r & " / " & String.Join(" / ", b.Dialogos.Vistos))
+        End Using
+    End Sub
+
+    ' The third party search for any kind of party: W34A chosen and accepted gives its customer type.
+    <Fact>
+    Public Sub BusquedaDeTodos_AceptaElTerceroConSuTipo()
+        Using b As New Base027
+            Datos(b)
+            Dim f = b.Mostrar(New StrTrazabilidad.XF_Tercero(StrTrazabilidad.XF_Tercero.TiposBasicos.todos, ""))
+            DirectCast(Base027.Ctl(f, "CoTercero"), DevExpress.XtraEditors.ComboBoxEdit).EditValue = "W34A: Carnes W34A"
+            Base027.Pausa()
+            DirectCast(Base027.Ctl(f, "BBI_Aceptar"), DevExpress.XtraBars.BarItem).PerformClick()
+            Base027.Pausa()
+            Assert.True(DialogResult.OK = f.DialogResult, String.Join(" / ", b.Dialogos.Vistos))
+            Assert.Equal("W4C", f.z_Tipo)
+            Assert.Equal("W34A", f.z_Tercero)
         End Using
     End Sub
 

@@ -217,6 +217,7 @@ Public Class XF_Tercero
                     Select Case _tipoBasico
                         Case TiposBasicos.cliente : LTipoTercero.Text = DrTercero("COD_TIPO_DEFECTO").ToString
                         Case TiposBasicos.proveedor : LTipoTercero.Text = DrTercero("COD_TIPO_P").ToString
+                        Case TiposBasicos.todos : LTipoTercero.Text = If(DrTercero("COD_TIPO_DEFECTO").ToString <> "", DrTercero("COD_TIPO_DEFECTO").ToString, DrTercero("COD_TIPO_P").ToString)
                     End Select
 
 
