@@ -48,4 +48,23 @@ Public Class InicioTests
         End Using
     End Sub
 
+    ' A machine with no workstation of its own gets the next one, under its name, as the program starts.
+    <Fact>
+    Public Sub EquipoSinPuesto_SeLeCreaElSiguiente()
+        Using b As New Base027
+            Dim db = b.ST.Core.dbComunes
+            ' Only the shipped workstation 001, now on another machine.
+            db.EjecutarSql("DELETE FROM S_Puestos WHERE Puesto<>'001'", False)
+            db.EjecutarSql("UPDATE S_Puestos SET Equipo='OTRO' WHERE Puesto='001'", False)
+            Try
+                Base027.Llamar(b.ST, "ComprobarPuestoEsNuevo")
+                Assert.Equal("002", b.ST.Core.Puesto)
+                Assert.Equal("002", SL.__DB.__A_Texto(db.DimeValorCampo("SELECT Puesto FROM S_Puestos WHERE Equipo=" & db.SQL.PonComillas(Environment.MachineName))))
+            Finally
+                db.EjecutarSql("DELETE FROM S_Puestos WHERE Puesto<>'001'", False)
+                db.EjecutarSql("UPDATE S_Puestos SET Equipo=HOST_NAME() WHERE Puesto='001'", False)
+            End Try
+        End Using
+    End Sub
+
 End Class

@@ -187,8 +187,8 @@ Public Class __StrTrazabilidad
     End Function
     Private Function ComprobarPuestoEsNuevo() As Boolean
         Try
-            ' Workstation registration only runs when PuestoForzado is not empty.
-            If Not Core.PuestoForzado = "" Then
+            ' Workstation registration only runs when no workstation was given (PuestoForzado empty).
+            If Core.PuestoForzado = "" Then
 
                 Dim OSql As Object() = Core.dbComunes.DimeValorCampos("SELECT Puesto,Usuario FROM S_Puestos WHERE Equipo=" & Core.dbComunes.SQL.PonComillas(Core.NombreMaquina))
                 If OSql IsNot Nothing Then
