@@ -465,8 +465,6 @@ Partial Public Class __Core
 
                     Sql = "EMPRESA=" & _DB.SQL.PonComillas(_core.Sistema.Empresa.Codigo)
 
-                    Dim texto = ""
-                    If casillaTexto IsNot Nothing Then texto = casillaTexto.Text
                     ' Lists every branch of the current company, annulled ones included.
                     If WinPantallaSeleccionar(casillaTexto, "{Codigo},{Nombre}", "",
                                          multiseleccion, Sql, "Delegacion", False, t, "") = DialogResult.OK Then
