@@ -671,7 +671,7 @@ Public Class ClSincro
                     If db Is Nothing Then
                         With BBDD_Destino
                             db = New SL.__DB(.TipoConexion, .CnxCadena, "", Nothing, "", "", 45, "")
-                            If db.Conectar Then Else Falla = True : Exit For
+                            If db.Conectar Then Else Falla = True : db = Nothing : Exit For
                         End With
                     End If
                     Sql = SqlCompr(N)
@@ -712,6 +712,7 @@ Public Class ClSincro
                     End If
                 End If
             Next
+            db?.Conexion.Dispose()
             Return Not Falla
         Catch ex As Exception
             DarInformacionProceso(ex.ToString, "L")

@@ -167,6 +167,21 @@ Public Class SincroTests
         Assert.Equal("Acción mal definida: XYZ", ex.Message)
     End Sub
 
+    Private Function ConexionesAlOrigen() As Integer
+        Return _ori.Info.SqlServer_Pool_NumeroConexiones(_nombres(0))
+    End Function
+
+    <Fact>
+    Public Sub ComprobacionesPreviasNoDejanConexionesAbiertas()
+        Plantilla()
+        _ori.EjecutarSql("UPDATE ZS_SINCRO_CAB SET DEST_ORIGEN=1")
+        _ori.EjecutarSql("UPDATE ZS_SINCRO_SECC SET SQL_COMPR_1='SELECT NOMBRE FROM CLIENTES WHERE CODIGO=''@C{CODIGO}'''")
+        Dim antes = ConexionesAlOrigen()
+        Ejecutar()
+        Assert.Equal("R", Marca("C3"))
+        Assert.Equal(antes, ConexionesAlOrigen())
+    End Sub
+
     Private Function Ventana() As StrSincro.FMain
         GetType(StrSincro.ClSincro).Assembly.GetType("StrSincro.ModGlobal").GetField("StrDb").SetValue(Nothing, _ori)
         Dim f As New StrSincro.FMain
