@@ -988,6 +988,7 @@ Public Class ClSincro
                     End If
                 End If
             End If
+            If db IsNot db_des Then db.Conexion.Dispose()
             Return AccionLinea
         Catch ex As Exception
             Throw New Exception("Acc.ComprobarRegistro:", ex)

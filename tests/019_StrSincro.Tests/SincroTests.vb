@@ -182,6 +182,16 @@ Public Class SincroTests
         Assert.Equal(antes, ConexionesAlOrigen())
     End Sub
 
+    <Fact>
+    Public Sub ComprobarSiExisteEnTransaccionNoDejaConexionesAbiertas()
+        Plantilla(transaccion:="L")
+        _ori.EjecutarSql("UPDATE ZS_SINCRO_CAB SET DEST_ORIGEN=1")
+        Dim antes = ConexionesAlOrigen()
+        Ejecutar()
+        Assert.Equal("R", Marca("C3"))
+        Assert.Equal(antes, ConexionesAlOrigen())
+    End Sub
+
     Private Function Ventana() As StrSincro.FMain
         GetType(StrSincro.ClSincro).Assembly.GetType("StrSincro.ModGlobal").GetField("StrDb").SetValue(Nothing, _ori)
         Dim f As New StrSincro.FMain
