@@ -983,7 +983,7 @@ Public Class XtraGridManager
                 filaSiguiente = filaOrigen
                 filas = txt.Split(vbNewLine) 'Split en líneas
                 For Each Linea As String In filas
-                    If Linea = "" Then
+                    If Linea.Replace(vbLf, "") = "" Then
 
                     Else
                         ' Any CR or LF characters left over from the split are removed from each

@@ -250,4 +250,31 @@ Public Class ReglasTests
         f.Close()
     End Sub
 
+    ' A block copied from a spreadsheet ends with a line break: the row after the block keeps its value.
+    <Fact>
+    Public Sub PegarUnBloqueNoVaciaLaFilaQueLeSigue()
+        Dim f As Form = Nothing
+        Dim vista = VistaEditable(NuevaDb("r_pegar_siguiente"), f)
+        vista.FocusedRowHandle = 0
+        vista.FocusedColumn = vista.Columns("Nombre")
+        Clipboard.SetText("Uno" & vbCrLf & "Dos" & vbCrLf)
+        Assert.True(CType(f.Tag, XtraGridManager).Pegar())
+        Assert.Equal({"Uno", "Dos", "Arandela"}, Enumerable.Range(0, 3).Select(Function(i) vista.GetRowCellValue(i, "Nombre").ToString).ToArray)
+        f.Close()
+    End Sub
+
+    Private Shared Function VistaEditable(db As SW.__DB, ByRef f As Form) As DevExpress.XtraGrid.Views.Grid.GridView
+        Dim grid As New DevExpress.XtraGrid.GridControl()
+        Dim vista As New DevExpress.XtraGrid.Views.Grid.GridView()
+        grid.MainView = vista
+        f = New Form
+        f.Controls.Add(grid)
+        Mostrar(f)
+        Dim g As New XtraGridManager(grid, db)
+        Assert.True(g.RellenaLista("SELECT Codigo,Nombre,Importe FROM T_Prueba ORDER BY Codigo"))
+        vista.OptionsBehavior.Editable = True
+        f.Tag = g
+        Return vista
+    End Function
+
 End Class
