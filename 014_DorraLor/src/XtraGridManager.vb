@@ -986,6 +986,7 @@ Public Class XtraGridManager
                     If Linea.Replace(vbLf, "") = "" Then
 
                     Else
+                        nlineas -= 1
                         ' Any CR or LF characters left over from the split are removed from each
                         ' line.
                         Linea = Linea.Replace(vbNewLine, "")
@@ -1006,9 +1007,9 @@ Public Class XtraGridManager
                         UpdateCurrentRow()
                     End If
                     ' Empty lines still advance one row. A new row is added when the next target
-                    ' is within two rows of the end, so a long block extends the grid.
+                    ' is past the end and lines remain to paste, so a long block extends the grid.
                     filaSiguiente += 1
-                    If filaSiguiente >= GridV.RowCount - 2 Then
+                    If nlineas > 0 AndAlso filaSiguiente >= GridV.RowCount Then
                         GridV.AddNewRow()
                     End If
                     GridV.FocusedRowHandle = filaSiguiente

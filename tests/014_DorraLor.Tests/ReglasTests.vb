@@ -263,6 +263,19 @@ Public Class ReglasTests
         f.Close()
     End Sub
 
+    ' A block pasted on the last rows fills them and adds no empty row to the list.
+    <Fact>
+    Public Sub PegarUnBloqueEnLasUltimasFilasNoAnadeFilasVacias()
+        Dim f As Form = Nothing
+        Dim vista = VistaEditable(NuevaDb("r_pegar_final"), f)
+        vista.FocusedRowHandle = 3
+        vista.FocusedColumn = vista.Columns("Nombre")
+        Clipboard.SetText("Uno" & vbCrLf & "Dos" & vbCrLf)
+        Assert.True(CType(f.Tag, XtraGridManager).Pegar())
+        Assert.Equal({"Tornillo", "Tuerca", "Arandela", "Uno", "Dos"}, CType(f.Tag, XtraGridManager).DimeDT().Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r("Nombre"))).ToArray)
+        f.Close()
+    End Sub
+
     Private Shared Function VistaEditable(db As SW.__DB, ByRef f As Form) As DevExpress.XtraGrid.Views.Grid.GridView
         Dim grid As New DevExpress.XtraGrid.GridControl()
         Dim vista As New DevExpress.XtraGrid.Views.Grid.GridView()
