@@ -964,7 +964,7 @@ Public Class XtraGridManager
                 End If
 
                 'Validar columna no sea ReadOnly
-                For i = columnaActual To columnaActual + columnasEnBrutoCopiadas - 1
+                For i = columnaActual To Math.Min(columnaActual + columnasEnBrutoCopiadas, GridV.Columns.Count) - 1
                     If GridV.Columns(i).ReadOnly Then
                         Dim r As MsgBoxResult
                         r = MsgBox("La columna " & i.ToString & " '" & GridV.Columns(i).Caption & "' es de solo lectura, y por tanto no se podrán pegar los datos" & vbNewLine & "¿Desea continuar y pegar el resto de celdas, ignorando las que coincidan con columnas de solo lectura?", MsgBoxStyle.YesNo)

@@ -276,6 +276,19 @@ Public Class ReglasTests
         f.Close()
     End Sub
 
+    ' A block wider than the columns left from the focused one is pasted, and its values past the last column are dropped.
+    <Fact>
+    Public Sub PegarUnBloqueMasAnchoQueLasColumnasRestantesPegaLasQueCaben()
+        Dim f As Form = Nothing
+        Dim vista = VistaEditable(NuevaDb("r_pegar_ancho"), f)
+        vista.FocusedRowHandle = 0
+        vista.FocusedColumn = vista.Columns("Importe")
+        Clipboard.SetText("7" & vbTab & "8" & vbCrLf)
+        Assert.True(CType(f.Tag, XtraGridManager).Pegar())
+        Assert.Equal(7D, vista.GetRowCellValue(0, "Importe"))
+        f.Close()
+    End Sub
+
     Private Shared Function VistaEditable(db As SW.__DB, ByRef f As Form) As DevExpress.XtraGrid.Views.Grid.GridView
         Dim grid As New DevExpress.XtraGrid.GridControl()
         Dim vista As New DevExpress.XtraGrid.Views.Grid.GridView()
