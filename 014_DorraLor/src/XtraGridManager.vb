@@ -1041,6 +1041,7 @@ Public Class XtraGridManager
             Next
             Return True
         Catch ex As Exception
+            SW.Util.MostrarError(ex)
         End Try
     End Function
     Private Function GeneraParametrosSnap(FF As XF_Snap, Tipo As String, Ruta As String) As Boolean

@@ -289,6 +289,24 @@ Public Class ReglasTests
         f.Close()
     End Sub
 
+    ' A pasted value that the column cannot take is reported to the user.
+    <Fact>
+    Public Sub PegarUnValorQueLaColumnaNoAdmiteDaElError()
+        Dim f As Form = Nothing
+        Dim vista = VistaEditable(NuevaDb("r_pegar_error"), f)
+        vista.FocusedRowHandle = 0
+        vista.FocusedColumn = vista.Columns("Importe")
+        Clipboard.SetText("doce" & vbCrLf)
+        SW.Util.lanzarExcepcion = True
+        Try
+            Assert.ThrowsAny(Of Exception)(Function() CType(f.Tag, XtraGridManager).Pegar())
+        Finally
+            SW.Util.lanzarExcepcion = False
+        End Try
+        Assert.Equal(12.5D, vista.GetRowCellValue(0, "Importe"))
+        f.Close()
+    End Sub
+
     Private Shared Function VistaEditable(db As SW.__DB, ByRef f As Form) As DevExpress.XtraGrid.Views.Grid.GridView
         Dim grid As New DevExpress.XtraGrid.GridControl()
         Dim vista As New DevExpress.XtraGrid.Views.Grid.GridView()
