@@ -76,6 +76,24 @@ Public Class ExternosTests
         End Using
     End Sub
 
+    ' A line with no price after a priced line: it takes the price of its item's lookup (none
+    ' without a tariff), not the price of the line before.
+    <Fact>
+    Public Sub PedidosEdi_LineaSinPrecio_NoTomaElDeLaLineaAnterior()
+        Using b As New Base027
+            DatosEdi(b)
+            Orders("4713", "220", "8400000000017")
+            File.WriteAllText(Path.Combine(Carpeta, "ORDERS_LIN.TXT"),
+                              Registro(410, 1, "4713".PadLeft(8), 9, "00001", 14, "8410000000019", 257, "12.5", 272, "KGM", 354, "00007500") & vbCrLf &
+                              Registro(410, 1, "4713".PadLeft(8), 9, "00002", 82, "ED002", 257, "3.0", 272, "PCE") & vbCrLf)
+            Assert.True(StrTrazabilidad.StrT.Doc.Edi.ImportarPedidosEdi(True), String.Join(" / ", b.Dialogos.Vistos))
+            Dim docs = b.ST.Core.Empresa.Docs
+            Dim cod = "0004713" & Format(Now, "ddMMyy") & "00"
+            Assert.Equal(7.5, CDbl(b.Valor("SELECT PRECIO FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "' AND COD_ARTICULO='ED1'")), 3)
+            Assert.Equal(0.0, CDbl(b.Valor("SELECT PRECIO FROM " & docs.TablaAlbVLin & " WHERE COD_PEDIDO='" & cod & "' AND COD_ARTICULO='ED002'")), 3)
+        End Using
+    End Sub
+
     ' A buyer EAN that no customer has: the run is cancelled, no order is made, the mailbox is
     ' emptied and the files go back under their names for the next run.
     <Fact>

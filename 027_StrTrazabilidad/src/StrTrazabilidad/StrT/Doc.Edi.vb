@@ -325,7 +325,7 @@ Partial Friend Class Edi
                         CodPedidoRaiz = CodPedido
 
                         ' The price carries three implied decimals. When the text is not numeric,
-                        ' PrecioCompra and PrecioArchivo keep the values from the previous row.
+                        ' the line keeps the price of the item lookup.
                         PrecioUnitarioTxt = Trim(Mid(R, 353 + 1, 8))
 
                         If IsNumeric(PrecioUnitarioTxt) Then
@@ -384,7 +384,7 @@ Partial Friend Class Edi
                                         If Articulos.DimeValorCampo(CodArticuloTA, "UD_EXPED") = "KG" Then UDMedida = "KGM"
                                         If UDMedida = "KGM" Then CantidadBulto = 0 : CantidadUnidades = Cant
                                     End If
-                                    If BorrarUnidadMedida Then
+                                    If BorrarUnidadMedida AndAlso IsNumeric(PrecioUnitarioTxt) Then
                                         PrecioCompra = PrecioArchivo
                                     End If
                                     ' The concept is blanked here unless EdiPedVImpConcepto is
@@ -411,7 +411,7 @@ Partial Friend Class Edi
 
                             If Not DimeArticuloPrecio(RefFA, FLog, IdArticulo, CodArticuloTA, DescArticulo, CodCliente, CodCentroCli, EanArticulo, PrecioCompra, True, CodTransportista, CodVendedor, CantidadBulto, CantidadUnidades, CodDivisa, Observaciones, silencio) Then Cancelar = True
 
-                            If BorrarUnidadMedida Then
+                            If BorrarUnidadMedida AndAlso IsNumeric(PrecioUnitarioTxt) Then
                                 PrecioCompra = PrecioArchivo
                             End If
 
