@@ -136,6 +136,12 @@ Partial Friend Class XF_FormulasPreparar
             Else
                 If netoIni <> 0 Then
                     Dim uds As Integer = udsIni * PNeto / netoIni
+                    ' The weighed part, with its share of the units, is split off the ID, and the
+                    ' new piece is what is registered; the rest stays in stock under the ID.
+                    Dim logi As __Logistica = __Logistica.__NuevaLogistica(_core, id)
+                    logi.NumBultos = uds
+                    logi.PesoBrutoVisor = PNeto + logi.Tara
+                    id = _core.Empresa.ProduccionElementos.Dividir(id, logi)
                 End If
             End If
 

@@ -96,6 +96,43 @@ Public Class FormulasTests
         End Using
     End Sub
 
+    ' Weighing less than the oldest stock holds: the weighed part, with its share of the boxes, is
+    ' split off into a new piece that goes into the preparation; the rest stays in the store.
+    <Fact>
+    Public Sub UnaPesadaMenorQueElIdPasaSoloLaParteYElRestoQuedaEnAlmacen()
+        Using b As New Base
+            b.Sql("DELETE FROM MRP_Formulas")
+            b.Sql("DELETE FROM MRP_FormulasLin")
+            b.Sql("DELETE FROM ELEM_RECEPCION")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo IN ('MP1','PT2')")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('MP1', 'Magro'), ('PT2', 'Picadillo')")
+            b.Sql("INSERT INTO MRP_Formulas (TipoFormula, Formula, Version, Nombre, Cantidad, Ud, Estado) VALUES ('ESP', 'PICA', '1', 'Picadillo', 50, 'kg', 'Vigente')")
+            b.Sql("INSERT INTO MRP_FormulasLin (TipoFormula, Formula, Version, Linea, TipoLinea, CodArticulo, Orden, Cantidad_IN, Cantidad_OUT) VALUES " &
+                  "('ESP', 'PICA', '1', 1, 'IN', 'MP1', 1, 10, NULL), ('ESP', 'PICA', '1', 2, 'OUT', 'PT2', 2, NULL, 50)")
+            ' 20 kg of lean meat in 4 boxes; 5 kg are weighed.
+            b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, NUM_BULTOS, Destino, FechaRec) VALUES " &
+                  "('1000000000011', 'MP1', 20, 0, 4, 'Almacen', '2026-01-02')")
+            Dim f = b.Mostrar(b.Core.Empresa.Formulas.WinPantallaMaestro())
+            Base.Llamar(f, "GridView1_SelectionChanged", Nothing, Nothing)
+            Dim codigo = ""
+            b.Dialogos.Acciones("XF_FormulasPreparar") = Sub(p)
+                                                             CType(Base.Ctl(p, "TCantidadPreparar"), Control).Text = "25"
+                                                             Base.Llamar(p, "BComenzar_Click", Nothing, EventArgs.Empty)
+                                                             codigo = CType(Base.Ctl(p, "LCodigoPreparado"), Control).Text
+                                                             CType(Base.Ctl(p, "XtraTabMP"), DevExpress.XtraTab.XtraTabControl).SelectedTabPageIndex = 1
+                                                             Base.Llamar(p, "RellenarFIFO")
+                                                             CType(Base.Ctl(p, "TTaraMP"), Control).Text = "0"
+                                                             CType(Base.Ctl(p, "TBrutoMP"), Control).Text = "5"
+                                                             Base.Llamar(p, "BRegistrarMP_Click", Nothing, EventArgs.Empty)
+                                                             p.Close()
+                                                         End Sub
+            Base.Llamar(f, "BBI_Preparar_ItemClick", Nothing, Nothing)
+            Assert.NotEqual("", codigo)
+            Assert.Equal("5 1 " & codigo, b.Valor("SELECT GROUP_CONCAT(CAST(PESO_BRUTO-TARA AS INTEGER) || ' ' || NUM_BULTOS || ' ' || PARTE, ',') FROM ELEM_RECEPCION WHERE ParteDestino=PARTE"))
+            Assert.Equal("15 3 Almacen", b.Valor("SELECT CAST(PESO_BRUTO-TARA AS INTEGER) || ' ' || NUM_BULTOS || ' ' || Destino FROM ELEM_RECEPCION WHERE ID='1000000000011'"))
+        End Using
+    End Sub
+
     ' The rows a grid of the form shows.
     Private Shared Function Filas(f As Form, grid As String) As DataRow()
         Dim d = CType(Base.Ctl(f, grid), DevExpress.XtraGrid.GridControl).DataSource
