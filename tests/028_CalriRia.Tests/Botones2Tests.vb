@@ -64,6 +64,37 @@ Public Class Botones2Tests
         End Using
     End Sub
 
+    ' Shipping pig carcasses (slaughter program 1) onto an order: a carcass from the slaughter table
+    ' is booked, and an 18-character code is refused with nothing written for it.
+    <Fact>
+    Public Sub MercanciaColgada_UnCodigoDe18CaracteresNoSeGrabaSinId()
+        Using b As New Base
+            b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='ProgramaMatanza'")
+            b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('ProgramaMatanza', '1', '*', '*', '*')")
+            b.Sql("DELETE FROM TB_EXPVAQUERO WHERE COD_PEDIDO='W52'")
+            ' The slaughter table keeps the order line each carcass was shipped on.
+            If b.Valor("SELECT COUNT(*) FROM pragma_table_info('TB_MAQUILA') WHERE name='ALBV_LINEA'") = "0" Then b.Sql("ALTER TABLE TB_MAQUILA ADD ALBV_LINEA int")
+            b.Sql("DELETE FROM TB_MAQUILA WHERE ID='1120260050025'")
+            b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W52C'")
+            b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W52C', 'Canal de cerdo')")
+            b.Sql("DELETE FROM " & b.Core.Empresa.Docs.TablaAlbVLin & " WHERE COD_PEDIDO='W52'")
+            b.Sql("INSERT INTO " & b.Core.Empresa.Docs.TablaAlbVLin & " (COD_PEDIDO, SIGES_NMLINEA, COD_ARTICULO, CONCEPTO) VALUES ('W52', 1, 'W52C', 'Canal de cerdo')")
+            b.Sql("INSERT INTO TB_MAQUILA (ID, FECHA, N_ANIMAL, BRUTO, TARA) VALUES ('1120260050025', '2026-01-05', 25, 90, 0)")
+            Dim f = b.Mostrar(New FrmOpMercanciaColgada(b.Core, False, ""))
+            DirectCast(Base.Ctl(f, "LPedido"), Control).Text = "W52"
+            DirectCast(Base.Ctl(f, "LNumLinea"), Control).Text = "1"
+            Dim visor = DirectCast(Base.Ctl(f, "Visor1"), StrVisor)
+            For Each id In {"1120260050025", "001234567890123456"}
+                visor.Logistica.PesoBrutoVisor = 90
+                DirectCast(Base.Ctl(f, "TId"), Control).Text = id
+                Base.Clic(Base.Ctl(f, "BGrabar"))
+                Base.Pausa()
+            Next
+            Assert.Equal("1", b.Valor("SELECT COUNT(*) FROM TB_EXPVAQUERO WHERE COD_PEDIDO='W52'"))
+            Assert.Equal("25", b.Valor("SELECT N_ANIMAL FROM TB_EXPVAQUERO WHERE COD_PEDIDO='W52'"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub MensajeSiNo_SusBotonesResponden()
         Using b As New Base
