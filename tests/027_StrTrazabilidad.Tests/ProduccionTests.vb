@@ -544,4 +544,39 @@ Public Class ProduccionTests
         End Using
     End Sub
 
+    ' A piece grouped into a box with the old label format: closing the box prints the label with
+    ' the box's article and net in its row slots.
+    <Fact>
+    Public Sub AgruparEnCajas_FormatoAntiguo_ImprimeLaEtiquetaDeLaCaja()
+        Using b As New Base027
+            Dim carpeta = Path.Combine(Path.GetTempPath(), "etiquetas-caja-" & Guid.NewGuid.ToString("N"))
+            Dim etiquetadora = Base027.StandIn("EtiquetadoraTcp", "9100 """ & carpeta & """")
+            Try
+                b.Sql("DELETE FROM TB_CONFIG WHERE Parametro='PrefijoSSCC_Caja'")
+                b.Sql("INSERT INTO TB_CONFIG (Parametro, Valor, Perfil, Usuario, Puesto) VALUES ('PrefijoSSCC_Caja', '8455', '*', '*', '*')")
+                b.Sql("DELETE FROM TB_CONTADORES WHERE Tipo='CJ'")
+                b.Sql("INSERT INTO TB_CONTADORES (Tipo, Serie, Empresa, DELEGACION, EJERCICIO, NUMERO, MAXIMO, MINIMO) VALUES ('CJ', 'CJ', 'EMP1', '01', '9999', 0, 0, 1)")
+                b.Sql("DELETE FROM ARTICULOS WHERE Cod_Articulo='W55A'")
+                b.Sql("INSERT INTO ARTICULOS (Cod_Articulo, Nombre) VALUES ('W55A', 'Lomo W55')")
+                b.Sql("DELETE FROM TB_ETIQUETAS WHERE COD_ETIQUETA='W55T'")
+                b.Sql("INSERT INTO TB_ETIQUETAS (COD_ETIQUETA, DESCRIPCION, Contenido, CH_AGRUP_CAJA) VALUES ('W55T', 'Caja W55', '^XA^FD{GRUP_COD01} {GRUP_NETO01}^FS^XZ', 1)")
+                b.Sql("DELETE FROM ELEM_RECEPCION WHERE ID='W55E1'")
+                b.Sql("INSERT INTO ELEM_RECEPCION (ID, COD_ARTICULO, PESO_BRUTO, TARA, Estado) VALUES ('W55E1', 'W55A', 10, 0.5, 'F')")
+                Dim f = b.Mostrar(New StrTrazabilidad.FAgruparEnCajas)
+                Dim etiqueta = DirectCast(Ctrl(f, "CoEtiqueta"), ComboBox)
+                etiqueta.SelectedIndex = Enumerable.Range(0, etiqueta.Items.Count).First(Function(i) etiqueta.GetItemText(etiqueta.Items(i)).StartsWith("W55T"))
+                DirectCast(Ctrl(f, "ChOld"), CheckBox).Checked = True
+                Ctrl(f, "TId").Text = "W55E1"
+                Base027.Llamar(f, "TId_KeyDown", Ctrl(f, "TId"), New KeyEventArgs(Keys.Enter))
+                Base027.Clic(Ctrl(f, "BCerrarAgrupacion"))
+                Assert.NotEqual("", b.Valor("SELECT CODCAJA FROM ELEM_RECEPCION WHERE ID='W55E1'"))
+                Base027.Pausa(500)
+                Dim etiquetas = If(Directory.Exists(carpeta), Directory.GetFiles(carpeta).Select(Function(a) File.ReadAllText(a)).ToArray(), {})
+                Assert.True({"^XA^FDW55A " & Format(9.5, b.ST.Core.FormatoPeso) & "^FS^XZ"}.SequenceEqual(etiquetas), String.Join(" / ", b.Dialogos.Vistos.Concat(etiquetas)))
+            Finally
+                Base027.Parar(etiquetadora)
+            End Try
+        End Using
+    End Sub
+
 End Class

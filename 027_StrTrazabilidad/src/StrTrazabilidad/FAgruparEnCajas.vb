@@ -189,6 +189,7 @@ Public Class FAgruparEnCajas
 
 
                     Loop
+                    _ST.Core.Utilidades.Etiquetado.ImprimeEtiqueta(CalriRia.__Core.__Utilidades.__Etiquetado.TiposEtiqueta.Agrupacion_caja, FormatoEtiqueta)
                 Else
                     Dim NombreEtiqueta As String = ""
                     Dim CodEtiqueta As String
