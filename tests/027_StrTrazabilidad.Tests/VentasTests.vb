@@ -478,7 +478,8 @@ Public Class VentasTests
 
     ' Customer W77A orders article W77B (12 trays a box) in trays: the first order asks for the
     ' customer's unit (answered X-BQ, kept in TB_UD_TERCERO), 25 trays make 2 boxes and 1 tray
-    ' (2,1); the next order reads the unit kept, 13 trays make 1,1.
+    ' (2,01); the next orders read the unit kept, 13 trays make 1,01 and 22 make 1 box and 10
+    ' trays (1,1).
     <Fact>
     Public Sub PedidoBarquetas_UnidadDelClienteGuardada_CuentaBandejasEnCajas()
         Using b As New Base027
@@ -491,14 +492,14 @@ Public Class VentasTests
             Ctrl(f, "TCentro").Text = "0"
             Dim intro = Sub(c As String) GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ctrl(f, c), {New KeyEventArgs(Keys.Enter)})
             b.Dialogos.Acciones("Form") = Sub(w) Responder(w, "X-BQ")
-            For Each bandejas In {"25", "13"}
+            For Each bandejas In {"25", "13", "22"}
                 Ctrl(f, "TReferencia").Text = "W77B"
                 intro("TReferencia")
                 Ctrl(f, "TUds").Text = bandejas
                 intro("TUds")
             Next
             Dim lv = DirectCast(Ctrl(f, "LV"), ListView)
-            Assert.Equal({"BQ|" & Format(2.1, ""), "BQ|" & Format(1.1, "")}, lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(6).Text & "|" & i.SubItems(7).Text))
+            Assert.Equal({"BQ|" & Format(2.01, ""), "BQ|" & Format(1.01, ""), "BQ|" & Format(1.1, "")}, lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(6).Text & "|" & i.SubItems(7).Text))
             Assert.Equal("BQ", b.Valor("SELECT UD_REC FROM TB_UD_TERCERO WHERE COD_TERCERO='W77A' AND COD_CENTRO='0' AND TIPO_TERCERO='W77C' AND COD_ARTICULO='W77B'"))
         End Using
     End Sub

@@ -463,10 +463,10 @@ Public Class FPedidoBarquetas
                     Case "BQ"
                         Cajas = Math.Floor(Uds / BandejasCaja)
                         ' Whole boxes are kept in the integer part and leftover trays in the
-                        ' tenths. For example, 25 trays at 12 per box gives floor 2 plus 1/10, so
-                        ' 2.1.
+                        ' decimals, as many digits as the largest leftover needs. For example, 25
+                        ' trays at 12 per box gives floor 2 plus 1/100, so 2.01, and 34 gives 2.1.
                         If Uds * BandejasCaja <> Cajas Then
-                            Cajas = Cajas + (Uds - (Cajas * BandejasCaja)) / 10
+                            Cajas = Cajas + (Uds - (Cajas * BandejasCaja)) / 10 ^ Len(Format(BandejasCaja - 1, "0"))
                         End If
                         Bandejas = Uds
                     Case Else
