@@ -314,7 +314,6 @@ Partial Public Class FrmOpMercanciaColgada
                 ' Nothing here reads a carcass out of an 18-character code, so it is refused rather
                 ' than booked with an empty Id.
                 SW.Util.DarMensaje("ID Incorrecto: " & Id) : Return False
-                If IsDate(SFecha) Then FechaM = CDate(SFecha)
             Else
                 ' An Id of up to 4 characters is a carcass number. It is expanded to "11", the
                 ' year, the 3-digit DiaJuliano value and the 4-digit number. For example, year
